@@ -1,0 +1,847 @@
+Namespace allaNia
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class AgeOutNew
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container
+        Dim GridLevelNode1 As DevExpress.XtraGrid.GridLevelNode = New DevExpress.XtraGrid.GridLevelNode
+        Dim GridLevelNode2 As DevExpress.XtraGrid.GridLevelNode = New DevExpress.XtraGrid.GridLevelNode
+        Dim GridLevelNode3 As DevExpress.XtraGrid.GridLevelNode = New DevExpress.XtraGrid.GridLevelNode
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(AgeOutNew))
+        Me.SchView = New DevExpress.XtraGrid.Views.Grid.GridView
+        Me.GridControl1 = New DevExpress.XtraGrid.GridControl
+        Me.LedView = New DevExpress.XtraGrid.Views.Grid.GridView
+        Me.GridView1 = New DevExpress.XtraGrid.Views.Grid.GridView
+        Me.CardView2 = New DevExpress.XtraGrid.Views.Card.CardView
+        Me.DbService1 = New allaNia.DBService.DBService
+        Me.Panel1 = New System.Windows.Forms.Panel
+        Me.LblBc = New System.Windows.Forms.Label
+        Me.txtBc = New System.Windows.Forms.TextBox
+        Me.lblbr = New System.Windows.Forms.Label
+        Me.Label2 = New System.Windows.Forms.Label
+        Me.MskDtt = New System.Windows.Forms.DateTimePicker
+        Me.CmbView = New System.Windows.Forms.ComboBox
+        Me.Button1 = New System.Windows.Forms.Button
+        Me.BtnClose = New System.Windows.Forms.Button
+        Me.BtnOk = New System.Windows.Forms.Button
+        Me.Label1 = New System.Windows.Forms.Label
+        Me.CmbExport = New System.Windows.Forms.ComboBox
+        Me.SaveFileDialog1 = New System.Windows.Forms.SaveFileDialog
+        Me.OpenFileDialog1 = New System.Windows.Forms.OpenFileDialog
+        Me.PrintingSystem1 = New DevExpress.XtraPrinting.PrintingSystem(Me.components)
+        Me.LblAcnm = New System.Windows.Forms.Label
+        Me.TxtCode = New System.Windows.Forms.TextBox
+        Me.Label3 = New System.Windows.Forms.Label
+        Me.OptLed = New System.Windows.Forms.RadioButton
+        Me.OptBill = New System.Windows.Forms.RadioButton
+        Me.ChkUnadj = New System.Windows.Forms.CheckBox
+        Me.Txtnod = New System.Windows.Forms.TextBox
+        Me.Label4 = New System.Windows.Forms.Label
+        Me.LblRep = New System.Windows.Forms.Label
+        Me.TxtRep = New System.Windows.Forms.TextBox
+        Me.Label5 = New System.Windows.Forms.Label
+        Me.Txtnod3 = New System.Windows.Forms.TextBox
+        Me.Label6 = New System.Windows.Forms.Label
+        Me.TxtNod2 = New System.Windows.Forms.TextBox
+        Me.Label7 = New System.Windows.Forms.Label
+        Me.Chksum = New System.Windows.Forms.CheckBox
+        Me.LblGc = New System.Windows.Forms.Label
+        Me.TxtGc = New System.Windows.Forms.TextBox
+        Me.Label8 = New System.Windows.Forms.Label
+        Me.ChkMaster = New System.Windows.Forms.CheckBox
+        Me.Txtnod4 = New System.Windows.Forms.TextBox
+        Me.Label9 = New System.Windows.Forms.Label
+        Me.Txtnod5 = New System.Windows.Forms.TextBox
+        Me.Label10 = New System.Windows.Forms.Label
+        Me.BtnBrsearch = New System.Windows.Forms.Button
+        Me.FraSel = New System.Windows.Forms.GroupBox
+        Me.ChkSel = New System.Windows.Forms.CheckBox
+        Me.ListCom = New System.Windows.Forms.ListView
+        Me.Nm = New System.Windows.Forms.ColumnHeader
+        Me.Code = New System.Windows.Forms.ColumnHeader
+        Me.LblStock = New System.Windows.Forms.Label
+        Me.BtnDone = New System.Windows.Forms.Button
+        CType(Me.SchView, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.GridControl1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.LedView, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.GridView1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.CardView2, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.Panel1.SuspendLayout()
+        CType(Me.PrintingSystem1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.FraSel.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'SchView
+        '
+        Me.SchView.Appearance.HeaderPanel.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.SchView.Appearance.HeaderPanel.Options.UseFont = True
+        Me.SchView.DetailHeight = 227
+        Me.SchView.GridControl = Me.GridControl1
+        Me.SchView.Name = "SchView"
+        Me.SchView.OptionsBehavior.Editable = False
+        Me.SchView.OptionsBehavior.ReadOnly = True
+        Me.SchView.OptionsMenu.ShowConditionalFormattingItem = True
+        Me.SchView.OptionsMenu.ShowGroupSummaryEditorItem = True
+        Me.SchView.OptionsView.ShowFooter = True
+        Me.SchView.VertScrollVisibility = DevExpress.XtraGrid.Views.Base.ScrollVisibility.Never
+        '
+        'GridControl1
+        '
+        Me.GridControl1.EmbeddedNavigator.Margin = New System.Windows.Forms.Padding(2)
+        GridLevelNode1.LevelTemplate = Me.SchView
+        GridLevelNode1.RelationName = "Level1"
+        GridLevelNode2.LevelTemplate = Me.LedView
+        GridLevelNode2.RelationName = "Level2"
+        GridLevelNode3.RelationName = "Level3"
+        Me.GridControl1.LevelTree.Nodes.AddRange(New DevExpress.XtraGrid.GridLevelNode() {GridLevelNode1, GridLevelNode2, GridLevelNode3})
+        Me.GridControl1.Location = New System.Drawing.Point(0, 2)
+        Me.GridControl1.MainView = Me.GridView1
+        Me.GridControl1.Margin = New System.Windows.Forms.Padding(2)
+        Me.GridControl1.Name = "GridControl1"
+        Me.GridControl1.Size = New System.Drawing.Size(699, 170)
+        Me.GridControl1.TabIndex = 2
+        Me.GridControl1.ViewCollection.AddRange(New DevExpress.XtraGrid.Views.Base.BaseView() {Me.LedView, Me.GridView1, Me.CardView2, Me.SchView})
+        '
+        'LedView
+        '
+        Me.LedView.Appearance.HeaderPanel.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LedView.Appearance.HeaderPanel.Options.UseFont = True
+        Me.LedView.GridControl = Me.GridControl1
+        Me.LedView.Name = "LedView"
+        Me.LedView.OptionsBehavior.Editable = False
+        Me.LedView.OptionsMenu.ShowConditionalFormattingItem = True
+        Me.LedView.OptionsMenu.ShowFooterItem = True
+        Me.LedView.OptionsMenu.ShowGroupSummaryEditorItem = True
+        Me.LedView.OptionsView.ShowFooter = True
+        '
+        'GridView1
+        '
+        Me.GridView1.Appearance.FooterPanel.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold)
+        Me.GridView1.Appearance.FooterPanel.Options.UseFont = True
+        Me.GridView1.Appearance.GroupFooter.BackColor = System.Drawing.Color.MidnightBlue
+        Me.GridView1.Appearance.GroupFooter.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.GridView1.Appearance.GroupFooter.ForeColor = System.Drawing.Color.White
+        Me.GridView1.Appearance.GroupFooter.Options.UseBackColor = True
+        Me.GridView1.Appearance.GroupFooter.Options.UseFont = True
+        Me.GridView1.Appearance.GroupFooter.Options.UseForeColor = True
+        Me.GridView1.Appearance.HeaderPanel.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.GridView1.Appearance.HeaderPanel.Options.UseFont = True
+        Me.GridView1.DetailHeight = 227
+        Me.GridView1.FixedLineWidth = 1
+        Me.GridView1.GridControl = Me.GridControl1
+        Me.GridView1.Name = "GridView1"
+        Me.GridView1.OptionsBehavior.Editable = False
+        Me.GridView1.OptionsBehavior.ReadOnly = True
+        Me.GridView1.OptionsMenu.ShowConditionalFormattingItem = True
+        Me.GridView1.OptionsMenu.ShowFooterItem = True
+        Me.GridView1.OptionsMenu.ShowGroupSummaryEditorItem = True
+        Me.GridView1.OptionsView.ShowFooter = True
+        '
+        'CardView2
+        '
+        Me.CardView2.CardWidth = 133
+        Me.CardView2.DetailHeight = 227
+        Me.CardView2.FocusedCardTopFieldIndex = 0
+        Me.CardView2.GridControl = Me.GridControl1
+        Me.CardView2.Name = "CardView2"
+        Me.CardView2.OptionsBehavior.Editable = False
+        '
+        'DbService1
+        '
+        Me.DbService1.Url = "http://localhost:64461/WebService.asmx"
+        Me.DbService1.UseDefaultCredentials = True
+        '
+        'Panel1
+        '
+        Me.Panel1.BackColor = System.Drawing.Color.White
+        Me.Panel1.Controls.Add(Me.GridControl1)
+        Me.Panel1.Location = New System.Drawing.Point(12, 119)
+        Me.Panel1.Name = "Panel1"
+        Me.Panel1.Size = New System.Drawing.Size(905, 339)
+        Me.Panel1.TabIndex = 196
+        '
+        'LblBc
+        '
+        Me.LblBc.BackColor = System.Drawing.Color.AliceBlue
+        Me.LblBc.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.LblBc.Font = New System.Drawing.Font("Calibri", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LblBc.Location = New System.Drawing.Point(138, 18)
+        Me.LblBc.Name = "LblBc"
+        Me.LblBc.Size = New System.Drawing.Size(172, 20)
+        Me.LblBc.TabIndex = 202
+        Me.LblBc.Visible = False
+        '
+        'txtBc
+        '
+        Me.txtBc.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.txtBc.Font = New System.Drawing.Font("Calibri", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtBc.Location = New System.Drawing.Point(57, 17)
+        Me.txtBc.MaxLength = 3
+        Me.txtBc.Name = "txtBc"
+        Me.txtBc.Size = New System.Drawing.Size(75, 23)
+        Me.txtBc.TabIndex = 0
+        Me.txtBc.TabStop = False
+        Me.txtBc.Visible = False
+        '
+        'lblbr
+        '
+        Me.lblbr.AutoSize = True
+        Me.lblbr.Font = New System.Drawing.Font("Arial", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblbr.ForeColor = System.Drawing.Color.White
+        Me.lblbr.Location = New System.Drawing.Point(9, 20)
+        Me.lblbr.Name = "lblbr"
+        Me.lblbr.Size = New System.Drawing.Size(53, 16)
+        Me.lblbr.TabIndex = 203
+        Me.lblbr.Text = "Branch:"
+        Me.lblbr.Visible = False
+        '
+        'Label2
+        '
+        Me.Label2.AutoSize = True
+        Me.Label2.BackColor = System.Drawing.Color.Transparent
+        Me.Label2.Font = New System.Drawing.Font("Calibri", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label2.ForeColor = System.Drawing.Color.White
+        Me.Label2.Location = New System.Drawing.Point(316, 15)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(47, 19)
+        Me.Label2.TabIndex = 201
+        Me.Label2.Text = "As on"
+        Me.Label2.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'MskDtt
+        '
+        Me.MskDtt.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.MskDtt.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
+        Me.MskDtt.Location = New System.Drawing.Point(369, 14)
+        Me.MskDtt.Name = "MskDtt"
+        Me.MskDtt.Size = New System.Drawing.Size(110, 26)
+        Me.MskDtt.TabIndex = 1
+        '
+        'CmbView
+        '
+        Me.CmbView.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.CmbView.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.CmbView.FormattingEnabled = True
+        Me.CmbView.Items.AddRange(New Object() {"Grid View", "Card View", "Layout View"})
+        Me.CmbView.Location = New System.Drawing.Point(1014, 119)
+        Me.CmbView.Name = "CmbView"
+        Me.CmbView.Size = New System.Drawing.Size(131, 21)
+        Me.CmbView.TabIndex = 350
+        Me.CmbView.Visible = False
+        '
+        'Button1
+        '
+        Me.Button1.BackColor = System.Drawing.Color.FromArgb(CType(CType(55, Byte), Integer), CType(CType(152, Byte), Integer), CType(CType(221, Byte), Integer))
+        Me.Button1.FlatAppearance.BorderColor = System.Drawing.Color.White
+        Me.Button1.FlatAppearance.MouseDownBackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(128, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.Button1.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Red
+        Me.Button1.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.Button1.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Button1.ForeColor = System.Drawing.Color.White
+        Me.Button1.Image = CType(resources.GetObject("Button1.Image"), System.Drawing.Image)
+        Me.Button1.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.Button1.Location = New System.Drawing.Point(1137, 43)
+        Me.Button1.Name = "Button1"
+        Me.Button1.Size = New System.Drawing.Size(61, 31)
+        Me.Button1.TabIndex = 11
+        Me.Button1.Text = "Print"
+        Me.Button1.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.Button1.UseVisualStyleBackColor = False
+        '
+        'BtnClose
+        '
+        Me.BtnClose.BackColor = System.Drawing.Color.FromArgb(CType(CType(55, Byte), Integer), CType(CType(152, Byte), Integer), CType(CType(221, Byte), Integer))
+        Me.BtnClose.FlatAppearance.BorderColor = System.Drawing.Color.White
+        Me.BtnClose.FlatAppearance.MouseDownBackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(128, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.BtnClose.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Red
+        Me.BtnClose.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.BtnClose.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.BtnClose.ForeColor = System.Drawing.Color.White
+        Me.BtnClose.Image = CType(resources.GetObject("BtnClose.Image"), System.Drawing.Image)
+        Me.BtnClose.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.BtnClose.Location = New System.Drawing.Point(1204, 43)
+        Me.BtnClose.Name = "BtnClose"
+        Me.BtnClose.Size = New System.Drawing.Size(61, 31)
+        Me.BtnClose.TabIndex = 348
+        Me.BtnClose.Text = "Close"
+        Me.BtnClose.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.BtnClose.UseVisualStyleBackColor = False
+        '
+        'BtnOk
+        '
+        Me.BtnOk.BackColor = System.Drawing.Color.FromArgb(CType(CType(55, Byte), Integer), CType(CType(152, Byte), Integer), CType(CType(221, Byte), Integer))
+        Me.BtnOk.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Center
+        Me.BtnOk.FlatAppearance.BorderColor = System.Drawing.Color.White
+        Me.BtnOk.FlatAppearance.MouseDownBackColor = System.Drawing.Color.OliveDrab
+        Me.BtnOk.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Teal
+        Me.BtnOk.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.BtnOk.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.BtnOk.ForeColor = System.Drawing.Color.White
+        Me.BtnOk.Image = CType(resources.GetObject("BtnOk.Image"), System.Drawing.Image)
+        Me.BtnOk.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.BtnOk.Location = New System.Drawing.Point(1070, 43)
+        Me.BtnOk.Name = "BtnOk"
+        Me.BtnOk.Size = New System.Drawing.Size(61, 31)
+        Me.BtnOk.TabIndex = 10
+        Me.BtnOk.Text = "Show"
+        Me.BtnOk.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.BtnOk.UseVisualStyleBackColor = False
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label1.ForeColor = System.Drawing.Color.White
+        Me.Label1.Location = New System.Drawing.Point(990, 213)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(48, 14)
+        Me.Label1.TabIndex = 352
+        Me.Label1.Text = "Export"
+        Me.Label1.Visible = False
+        '
+        'CmbExport
+        '
+        Me.CmbExport.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.CmbExport.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.CmbExport.FormattingEnabled = True
+        Me.CmbExport.Items.AddRange(New Object() {"Excel(XLSX)", "Excel(XlS)", "PDF", "Docs", "HTML", "CSV", "Rtf", "Mht", "Text"})
+        Me.CmbExport.Location = New System.Drawing.Point(1042, 211)
+        Me.CmbExport.Name = "CmbExport"
+        Me.CmbExport.Size = New System.Drawing.Size(103, 21)
+        Me.CmbExport.TabIndex = 351
+        Me.CmbExport.Visible = False
+        '
+        'OpenFileDialog1
+        '
+        Me.OpenFileDialog1.FileName = "OpenFileDialog1"
+        '
+        'LblAcnm
+        '
+        Me.LblAcnm.BackColor = System.Drawing.Color.AliceBlue
+        Me.LblAcnm.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.LblAcnm.Font = New System.Drawing.Font("Calibri", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LblAcnm.Location = New System.Drawing.Point(882, 15)
+        Me.LblAcnm.Name = "LblAcnm"
+        Me.LblAcnm.Size = New System.Drawing.Size(383, 23)
+        Me.LblAcnm.TabIndex = 354
+        '
+        'TxtCode
+        '
+        Me.TxtCode.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.TxtCode.Font = New System.Drawing.Font("Courier New", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TxtCode.Location = New System.Drawing.Point(778, 14)
+        Me.TxtCode.MaxLength = 0
+        Me.TxtCode.Name = "TxtCode"
+        Me.TxtCode.Size = New System.Drawing.Size(98, 22)
+        Me.TxtCode.TabIndex = 5
+        '
+        'Label3
+        '
+        Me.Label3.AutoSize = True
+        Me.Label3.BackColor = System.Drawing.Color.Transparent
+        Me.Label3.Font = New System.Drawing.Font("Calibri", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label3.ForeColor = System.Drawing.Color.White
+        Me.Label3.Location = New System.Drawing.Point(729, 20)
+        Me.Label3.Name = "Label3"
+        Me.Label3.Size = New System.Drawing.Size(43, 19)
+        Me.Label3.TabIndex = 355
+        Me.Label3.Text = "Code"
+        Me.Label3.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'OptLed
+        '
+        Me.OptLed.AutoSize = True
+        Me.OptLed.BackColor = System.Drawing.Color.Transparent
+        Me.OptLed.Font = New System.Drawing.Font("Calibri", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.OptLed.ForeColor = System.Drawing.Color.White
+        Me.OptLed.Location = New System.Drawing.Point(244, 76)
+        Me.OptLed.Name = "OptLed"
+        Me.OptLed.Size = New System.Drawing.Size(112, 23)
+        Me.OptLed.TabIndex = 360
+        Me.OptLed.Text = "From Ledger"
+        Me.OptLed.UseVisualStyleBackColor = False
+        '
+        'OptBill
+        '
+        Me.OptBill.AutoSize = True
+        Me.OptBill.BackColor = System.Drawing.Color.Transparent
+        Me.OptBill.Checked = True
+        Me.OptBill.Font = New System.Drawing.Font("Calibri", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.OptBill.ForeColor = System.Drawing.Color.White
+        Me.OptBill.Location = New System.Drawing.Point(127, 75)
+        Me.OptBill.Name = "OptBill"
+        Me.OptBill.Size = New System.Drawing.Size(93, 23)
+        Me.OptBill.TabIndex = 359
+        Me.OptBill.TabStop = True
+        Me.OptBill.Text = "From Bills"
+        Me.OptBill.UseVisualStyleBackColor = False
+        '
+        'ChkUnadj
+        '
+        Me.ChkUnadj.AutoSize = True
+        Me.ChkUnadj.BackColor = System.Drawing.Color.Transparent
+        Me.ChkUnadj.Font = New System.Drawing.Font("Calibri", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ChkUnadj.ForeColor = System.Drawing.Color.White
+        Me.ChkUnadj.Location = New System.Drawing.Point(15, 75)
+        Me.ChkUnadj.Name = "ChkUnadj"
+        Me.ChkUnadj.Size = New System.Drawing.Size(106, 23)
+        Me.ChkUnadj.TabIndex = 358
+        Me.ChkUnadj.Text = "Unadjusted"
+        Me.ChkUnadj.UseVisualStyleBackColor = False
+        '
+        'Txtnod
+        '
+        Me.Txtnod.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Txtnod.Font = New System.Drawing.Font("Calibri", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Txtnod.Location = New System.Drawing.Point(92, 44)
+        Me.Txtnod.MaxLength = 3
+        Me.Txtnod.Name = "Txtnod"
+        Me.Txtnod.Size = New System.Drawing.Size(47, 23)
+        Me.Txtnod.TabIndex = 2
+        Me.Txtnod.TabStop = False
+        Me.Txtnod.Text = "30"
+        Me.Txtnod.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        '
+        'Label4
+        '
+        Me.Label4.AutoSize = True
+        Me.Label4.BackColor = System.Drawing.Color.Transparent
+        Me.Label4.Font = New System.Drawing.Font("Calibri", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label4.ForeColor = System.Drawing.Color.White
+        Me.Label4.Location = New System.Drawing.Point(12, 43)
+        Me.Label4.Name = "Label4"
+        Me.Label4.Size = New System.Drawing.Size(74, 19)
+        Me.Label4.TabIndex = 357
+        Me.Label4.Text = "Less Than"
+        '
+        'LblRep
+        '
+        Me.LblRep.BackColor = System.Drawing.Color.AliceBlue
+        Me.LblRep.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.LblRep.Font = New System.Drawing.Font("Calibri", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LblRep.Location = New System.Drawing.Point(882, 46)
+        Me.LblRep.Name = "LblRep"
+        Me.LblRep.Size = New System.Drawing.Size(173, 23)
+        Me.LblRep.TabIndex = 362
+        '
+        'TxtRep
+        '
+        Me.TxtRep.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.TxtRep.Font = New System.Drawing.Font("Calibri", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TxtRep.Location = New System.Drawing.Point(778, 46)
+        Me.TxtRep.MaxLength = 0
+        Me.TxtRep.Name = "TxtRep"
+        Me.TxtRep.Size = New System.Drawing.Size(98, 23)
+        Me.TxtRep.TabIndex = 6
+        Me.TxtRep.TabStop = False
+        '
+        'Label5
+        '
+        Me.Label5.AutoSize = True
+        Me.Label5.BackColor = System.Drawing.Color.Transparent
+        Me.Label5.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label5.ForeColor = System.Drawing.Color.White
+        Me.Label5.Location = New System.Drawing.Point(730, 49)
+        Me.Label5.Name = "Label5"
+        Me.Label5.Size = New System.Drawing.Size(34, 17)
+        Me.Label5.TabIndex = 363
+        Me.Label5.Text = "Rep:"
+        '
+        'Txtnod3
+        '
+        Me.Txtnod3.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Txtnod3.Font = New System.Drawing.Font("Calibri", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Txtnod3.Location = New System.Drawing.Point(280, 46)
+        Me.Txtnod3.MaxLength = 3
+        Me.Txtnod3.Name = "Txtnod3"
+        Me.Txtnod3.Size = New System.Drawing.Size(67, 23)
+        Me.Txtnod3.TabIndex = 4
+        Me.Txtnod3.TabStop = False
+        Me.Txtnod3.Text = "90"
+        Me.Txtnod3.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        '
+        'Label6
+        '
+        Me.Label6.AutoSize = True
+        Me.Label6.BackColor = System.Drawing.Color.Transparent
+        Me.Label6.Font = New System.Drawing.Font("Calibri", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label6.ForeColor = System.Drawing.Color.White
+        Me.Label6.Location = New System.Drawing.Point(249, 49)
+        Me.Label6.Name = "Label6"
+        Me.Label6.Size = New System.Drawing.Size(25, 19)
+        Me.Label6.TabIndex = 367
+        Me.Label6.Text = "To"
+        '
+        'TxtNod2
+        '
+        Me.TxtNod2.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.TxtNod2.Font = New System.Drawing.Font("Calibri", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TxtNod2.Location = New System.Drawing.Point(176, 46)
+        Me.TxtNod2.MaxLength = 3
+        Me.TxtNod2.Name = "TxtNod2"
+        Me.TxtNod2.Size = New System.Drawing.Size(67, 23)
+        Me.TxtNod2.TabIndex = 3
+        Me.TxtNod2.TabStop = False
+        Me.TxtNod2.Text = "60"
+        Me.TxtNod2.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        '
+        'Label7
+        '
+        Me.Label7.AutoSize = True
+        Me.Label7.BackColor = System.Drawing.Color.Transparent
+        Me.Label7.Font = New System.Drawing.Font("Calibri", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label7.ForeColor = System.Drawing.Color.White
+        Me.Label7.Location = New System.Drawing.Point(145, 49)
+        Me.Label7.Name = "Label7"
+        Me.Label7.Size = New System.Drawing.Size(25, 19)
+        Me.Label7.TabIndex = 365
+        Me.Label7.Text = "To"
+        '
+        'Chksum
+        '
+        Me.Chksum.AutoSize = True
+        Me.Chksum.BackColor = System.Drawing.Color.Transparent
+        Me.Chksum.Font = New System.Drawing.Font("Calibri", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Chksum.ForeColor = System.Drawing.Color.White
+        Me.Chksum.Location = New System.Drawing.Point(369, 77)
+        Me.Chksum.Name = "Chksum"
+        Me.Chksum.Size = New System.Drawing.Size(93, 23)
+        Me.Chksum.TabIndex = 368
+        Me.Chksum.Text = "Summary"
+        Me.Chksum.UseVisualStyleBackColor = False
+        '
+        'LblGc
+        '
+        Me.LblGc.BackColor = System.Drawing.Color.AliceBlue
+        Me.LblGc.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.LblGc.Font = New System.Drawing.Font("Calibri", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LblGc.Location = New System.Drawing.Point(882, 76)
+        Me.LblGc.Name = "LblGc"
+        Me.LblGc.Size = New System.Drawing.Size(174, 23)
+        Me.LblGc.TabIndex = 370
+        '
+        'TxtGc
+        '
+        Me.TxtGc.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.TxtGc.Font = New System.Drawing.Font("Calibri", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TxtGc.Location = New System.Drawing.Point(778, 76)
+        Me.TxtGc.MaxLength = 3
+        Me.TxtGc.Name = "TxtGc"
+        Me.TxtGc.Size = New System.Drawing.Size(98, 23)
+        Me.TxtGc.TabIndex = 7
+        Me.TxtGc.TabStop = False
+        '
+        'Label8
+        '
+        Me.Label8.AutoSize = True
+        Me.Label8.BackColor = System.Drawing.Color.Transparent
+        Me.Label8.Font = New System.Drawing.Font("Calibri", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label8.ForeColor = System.Drawing.Color.White
+        Me.Label8.Location = New System.Drawing.Point(716, 79)
+        Me.Label8.Name = "Label8"
+        Me.Label8.Size = New System.Drawing.Size(56, 19)
+        Me.Label8.TabIndex = 371
+        Me.Label8.Text = "Group:"
+        '
+        'ChkMaster
+        '
+        Me.ChkMaster.AutoSize = True
+        Me.ChkMaster.ForeColor = System.Drawing.Color.White
+        Me.ChkMaster.Location = New System.Drawing.Point(666, 49)
+        Me.ChkMaster.Name = "ChkMaster"
+        Me.ChkMaster.Size = New System.Drawing.Size(58, 17)
+        Me.ChkMaster.TabIndex = 372
+        Me.ChkMaster.Text = "Master"
+        Me.ChkMaster.UseVisualStyleBackColor = True
+        '
+        'Txtnod4
+        '
+        Me.Txtnod4.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Txtnod4.Font = New System.Drawing.Font("Calibri", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Txtnod4.Location = New System.Drawing.Point(383, 45)
+        Me.Txtnod4.MaxLength = 3
+        Me.Txtnod4.Name = "Txtnod4"
+        Me.Txtnod4.Size = New System.Drawing.Size(67, 23)
+        Me.Txtnod4.TabIndex = 373
+        Me.Txtnod4.TabStop = False
+        Me.Txtnod4.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        '
+        'Label9
+        '
+        Me.Label9.AutoSize = True
+        Me.Label9.BackColor = System.Drawing.Color.Transparent
+        Me.Label9.Font = New System.Drawing.Font("Calibri", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label9.ForeColor = System.Drawing.Color.White
+        Me.Label9.Location = New System.Drawing.Point(352, 48)
+        Me.Label9.Name = "Label9"
+        Me.Label9.Size = New System.Drawing.Size(25, 19)
+        Me.Label9.TabIndex = 374
+        Me.Label9.Text = "To"
+        '
+        'Txtnod5
+        '
+        Me.Txtnod5.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.Txtnod5.Font = New System.Drawing.Font("Calibri", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Txtnod5.Location = New System.Drawing.Point(496, 46)
+        Me.Txtnod5.MaxLength = 3
+        Me.Txtnod5.Name = "Txtnod5"
+        Me.Txtnod5.Size = New System.Drawing.Size(67, 23)
+        Me.Txtnod5.TabIndex = 375
+        Me.Txtnod5.TabStop = False
+        Me.Txtnod5.Text = "0"
+        Me.Txtnod5.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        '
+        'Label10
+        '
+        Me.Label10.AutoSize = True
+        Me.Label10.BackColor = System.Drawing.Color.Transparent
+        Me.Label10.Font = New System.Drawing.Font("Calibri", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label10.ForeColor = System.Drawing.Color.White
+        Me.Label10.Location = New System.Drawing.Point(465, 49)
+        Me.Label10.Name = "Label10"
+        Me.Label10.Size = New System.Drawing.Size(25, 19)
+        Me.Label10.TabIndex = 376
+        Me.Label10.Text = "To"
+        '
+        'BtnBrsearch
+        '
+        Me.BtnBrsearch.BackColor = System.Drawing.Color.Transparent
+        Me.BtnBrsearch.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.BtnBrsearch.CausesValidation = False
+        Me.BtnBrsearch.FlatStyle = System.Windows.Forms.FlatStyle.Popup
+        Me.BtnBrsearch.Font = New System.Drawing.Font("Calibri", 12.0!, System.Drawing.FontStyle.Bold)
+        Me.BtnBrsearch.ForeColor = System.Drawing.Color.White
+        Me.BtnBrsearch.Image = CType(resources.GetObject("BtnBrsearch.Image"), System.Drawing.Image)
+        Me.BtnBrsearch.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.BtnBrsearch.Location = New System.Drawing.Point(57, 18)
+        Me.BtnBrsearch.Name = "BtnBrsearch"
+        Me.BtnBrsearch.Size = New System.Drawing.Size(31, 22)
+        Me.BtnBrsearch.TabIndex = 381
+        Me.BtnBrsearch.TabStop = False
+        Me.BtnBrsearch.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.BtnBrsearch.UseVisualStyleBackColor = False
+        Me.BtnBrsearch.Visible = False
+        '
+        'FraSel
+        '
+        Me.FraSel.BackColor = System.Drawing.Color.Transparent
+        Me.FraSel.BackgroundImageLayout = System.Windows.Forms.ImageLayout.None
+        Me.FraSel.Controls.Add(Me.BtnDone)
+        Me.FraSel.Controls.Add(Me.ChkSel)
+        Me.FraSel.Controls.Add(Me.ListCom)
+        Me.FraSel.Controls.Add(Me.LblStock)
+        Me.FraSel.Location = New System.Drawing.Point(4, 42)
+        Me.FraSel.Name = "FraSel"
+        Me.FraSel.Size = New System.Drawing.Size(393, 363)
+        Me.FraSel.TabIndex = 382
+        Me.FraSel.TabStop = False
+        Me.FraSel.Visible = False
+        '
+        'ChkSel
+        '
+        Me.ChkSel.AutoSize = True
+        Me.ChkSel.ForeColor = System.Drawing.Color.White
+        Me.ChkSel.Location = New System.Drawing.Point(161, 340)
+        Me.ChkSel.Name = "ChkSel"
+        Me.ChkSel.Size = New System.Drawing.Size(70, 17)
+        Me.ChkSel.TabIndex = 264
+        Me.ChkSel.Text = "Select All"
+        Me.ChkSel.UseVisualStyleBackColor = True
+        '
+        'ListCom
+        '
+        Me.ListCom.CheckBoxes = True
+        Me.ListCom.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.Nm, Me.Code})
+        Me.ListCom.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ListCom.FullRowSelect = True
+        Me.ListCom.GridLines = True
+        Me.ListCom.HeaderStyle = System.Windows.Forms.ColumnHeaderStyle.Nonclickable
+        Me.ListCom.Location = New System.Drawing.Point(6, 3)
+        Me.ListCom.Name = "ListCom"
+        Me.ListCom.Size = New System.Drawing.Size(387, 328)
+        Me.ListCom.Sorting = System.Windows.Forms.SortOrder.Ascending
+        Me.ListCom.TabIndex = 3
+        Me.ListCom.UseCompatibleStateImageBehavior = False
+        Me.ListCom.View = System.Windows.Forms.View.Details
+        '
+        'Nm
+        '
+        Me.Nm.Text = "Name"
+        Me.Nm.Width = 300
+        '
+        'Code
+        '
+        Me.Code.Text = "Code"
+        Me.Code.Width = 100
+        '
+        'LblStock
+        '
+        Me.LblStock.AutoSize = True
+        Me.LblStock.BackColor = System.Drawing.Color.AliceBlue
+        Me.LblStock.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.LblStock.Font = New System.Drawing.Font("Calibri", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LblStock.ForeColor = System.Drawing.Color.DimGray
+        Me.LblStock.Location = New System.Drawing.Point(125, 184)
+        Me.LblStock.Name = "LblStock"
+        Me.LblStock.Size = New System.Drawing.Size(2, 21)
+        Me.LblStock.TabIndex = 100
+        Me.LblStock.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'BtnDone
+        '
+        Me.BtnDone.BackColor = System.Drawing.Color.FromArgb(CType(CType(55, Byte), Integer), CType(CType(152, Byte), Integer), CType(CType(221, Byte), Integer))
+        Me.BtnDone.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Center
+        Me.BtnDone.FlatAppearance.BorderColor = System.Drawing.Color.White
+        Me.BtnDone.FlatAppearance.MouseDownBackColor = System.Drawing.Color.OliveDrab
+        Me.BtnDone.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Teal
+        Me.BtnDone.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.BtnDone.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.BtnDone.ForeColor = System.Drawing.Color.White
+        Me.BtnDone.Image = My.Resources.Resources.check
+        Me.BtnDone.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.BtnDone.Location = New System.Drawing.Point(258, 333)
+        Me.BtnDone.Name = "BtnDone"
+        Me.BtnDone.Size = New System.Drawing.Size(61, 25)
+        Me.BtnDone.TabIndex = 265
+        Me.BtnDone.Text = "Done"
+        Me.BtnDone.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.BtnDone.UseVisualStyleBackColor = False
+        '
+        'AgeOutNew
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.BackColor = System.Drawing.Color.MidnightBlue
+        Me.CausesValidation = False
+        Me.ClientSize = New System.Drawing.Size(1278, 487)
+        Me.Controls.Add(Me.FraSel)
+        Me.Controls.Add(Me.BtnBrsearch)
+        Me.Controls.Add(Me.Txtnod5)
+        Me.Controls.Add(Me.Label10)
+        Me.Controls.Add(Me.Txtnod4)
+        Me.Controls.Add(Me.Label9)
+        Me.Controls.Add(Me.ChkMaster)
+        Me.Controls.Add(Me.LblGc)
+        Me.Controls.Add(Me.TxtGc)
+        Me.Controls.Add(Me.Label8)
+        Me.Controls.Add(Me.Chksum)
+        Me.Controls.Add(Me.Txtnod3)
+        Me.Controls.Add(Me.Label6)
+        Me.Controls.Add(Me.TxtNod2)
+        Me.Controls.Add(Me.Label7)
+        Me.Controls.Add(Me.LblRep)
+        Me.Controls.Add(Me.TxtRep)
+        Me.Controls.Add(Me.Label5)
+        Me.Controls.Add(Me.OptLed)
+        Me.Controls.Add(Me.OptBill)
+        Me.Controls.Add(Me.ChkUnadj)
+        Me.Controls.Add(Me.Txtnod)
+        Me.Controls.Add(Me.Label4)
+        Me.Controls.Add(Me.Label3)
+        Me.Controls.Add(Me.LblAcnm)
+        Me.Controls.Add(Me.TxtCode)
+        Me.Controls.Add(Me.Label1)
+        Me.Controls.Add(Me.CmbExport)
+        Me.Controls.Add(Me.CmbView)
+        Me.Controls.Add(Me.Button1)
+        Me.Controls.Add(Me.BtnClose)
+        Me.Controls.Add(Me.BtnOk)
+        Me.Controls.Add(Me.LblBc)
+        Me.Controls.Add(Me.txtBc)
+        Me.Controls.Add(Me.lblbr)
+        Me.Controls.Add(Me.Label2)
+        Me.Controls.Add(Me.MskDtt)
+        Me.Controls.Add(Me.Panel1)
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
+        Me.KeyPreview = True
+        Me.Name = "AgeOutNew"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "Age Wise Outstanding"
+        CType(Me.SchView, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.GridControl1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.LedView, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.GridView1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.CardView2, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.Panel1.ResumeLayout(False)
+        CType(Me.PrintingSystem1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.FraSel.ResumeLayout(False)
+        Me.FraSel.PerformLayout()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents DbService1 As allaNia.DBService.DBService
+    Friend WithEvents GridControl1 As DevExpress.XtraGrid.GridControl
+    Friend WithEvents GridView1 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents CardView2 As DevExpress.XtraGrid.Views.Card.CardView
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents LblBc As System.Windows.Forms.Label
+    Friend WithEvents txtBc As System.Windows.Forms.TextBox
+    Friend WithEvents lblbr As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents MskDtt As System.Windows.Forms.DateTimePicker
+    Friend WithEvents CmbView As System.Windows.Forms.ComboBox
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents BtnClose As System.Windows.Forms.Button
+    Friend WithEvents BtnOk As System.Windows.Forms.Button
+    Friend WithEvents SchView As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents LedView As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents CmbExport As System.Windows.Forms.ComboBox
+    Friend WithEvents SaveFileDialog1 As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents PrintingSystem1 As DevExpress.XtraPrinting.PrintingSystem
+    Friend WithEvents LblAcnm As System.Windows.Forms.Label
+    Friend WithEvents TxtCode As System.Windows.Forms.TextBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents OptLed As System.Windows.Forms.RadioButton
+    Friend WithEvents OptBill As System.Windows.Forms.RadioButton
+    Friend WithEvents ChkUnadj As System.Windows.Forms.CheckBox
+    Friend WithEvents Txtnod As System.Windows.Forms.TextBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents LblRep As System.Windows.Forms.Label
+    Friend WithEvents TxtRep As System.Windows.Forms.TextBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Txtnod3 As System.Windows.Forms.TextBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents TxtNod2 As System.Windows.Forms.TextBox
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Chksum As System.Windows.Forms.CheckBox
+    Friend WithEvents LblGc As System.Windows.Forms.Label
+    Friend WithEvents TxtGc As System.Windows.Forms.TextBox
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents ChkMaster As System.Windows.Forms.CheckBox
+    Friend WithEvents Txtnod4 As System.Windows.Forms.TextBox
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Txtnod5 As System.Windows.Forms.TextBox
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents BtnBrsearch As System.Windows.Forms.Button
+    Friend WithEvents FraSel As System.Windows.Forms.GroupBox
+    Friend WithEvents ChkSel As System.Windows.Forms.CheckBox
+    Friend WithEvents ListCom As System.Windows.Forms.ListView
+    Friend WithEvents Nm As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Code As System.Windows.Forms.ColumnHeader
+    Friend WithEvents LblStock As System.Windows.Forms.Label
+    Friend WithEvents BtnDone As System.Windows.Forms.Button
+End Class
+End Namespace

@@ -1,0 +1,73 @@
+Namespace allaNia
+Partial Class Indent
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents FraPending As System.Windows.Forms.GroupBox
+    Friend WithEvents DgvPend As System.Windows.Forms.DataGridView
+    Friend WithEvents DgvRpt As System.Windows.Forms.DataGridView
+    Friend WithEvents PnlTop As System.Windows.Forms.Panel
+    Friend WithEvents ChkAll As System.Windows.Forms.CheckBox
+    Friend WithEvents LblBranch As System.Windows.Forms.Label
+    Friend WithEvents txtBranch As System.Windows.Forms.TextBox
+    Friend WithEvents LblBranchCap As System.Windows.Forms.Label
+    Friend WithEvents TxtRem As System.Windows.Forms.TextBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents lblSuplier As System.Windows.Forms.Label
+    Friend WithEvents txtSupCode As System.Windows.Forms.TextBox
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents TxtInto As System.Windows.Forms.TextBox
+    Friend WithEvents DtpBdt As System.Windows.Forms.DateTimePicker
+    Friend WithEvents txtVouNo As System.Windows.Forms.TextBox
+    Friend WithEvents PnlBottom As System.Windows.Forms.Panel
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents LblNet As System.Windows.Forms.Label
+    Friend WithEvents Txtpc As System.Windows.Forms.TextBox
+    Friend WithEvents Lblerror As System.Windows.Forms.Label
+    Friend WithEvents cmbList As System.Windows.Forms.ComboBox
+    Friend WithEvents LblList As System.Windows.Forms.Label
+    Friend WithEvents TxtCode As System.Windows.Forms.TextBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents DtpDtt As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents DtpDtf As System.Windows.Forms.DateTimePicker
+    Friend WithEvents CmdAddnew As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents BtnBrstock As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents BtnExit As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents BtnSave As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents BtnList As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents BtnCreate As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents CmdSend As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents BtnApprove As DevExpress.XtraEditors.SimpleButton
+    Friend WithEvents LblCode As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents LblLms As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents LblCms As System.Windows.Forms.Label
+    Friend WithEvents LblSup As System.Windows.Forms.Label
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents LblGeneric As System.Windows.Forms.Label
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents LblCat As System.Windows.Forms.Label
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents LblCom As System.Windows.Forms.Label
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents LblStoreStk As System.Windows.Forms.Label
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents LblLms12 As System.Windows.Forms.Label
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents LblLms6 As System.Windows.Forms.Label
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents LblLms3 As System.Windows.Forms.Label
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents LblLms2 As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents OptOth As System.Windows.Forms.RadioButton
+    Friend WithEvents Optspl As System.Windows.Forms.RadioButton
+    Friend WithEvents OptAll As System.Windows.Forms.RadioButton
+    Friend WithEvents PnlHeader As System.Windows.Forms.Panel
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+End Class
+End Namespace

@@ -1,0 +1,76 @@
+Namespace allaNia
+Partial Class JOBOUTWARD
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents BtnUpdate As System.Windows.Forms.Button
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents PnlHeader As System.Windows.Forms.Panel
+    Friend WithEvents BtnHeaderMax As System.Windows.Forms.Button
+    Friend WithEvents BtnHeaderMin As System.Windows.Forms.Button
+    Friend WithEvents BtnHeaderClose As System.Windows.Forms.Button
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents Btnsave As System.Windows.Forms.Button
+    Friend WithEvents LblQty As System.Windows.Forms.TextBox
+    Friend WithEvents LblTot As System.Windows.Forms.TextBox
+    Friend WithEvents btnexit As System.Windows.Forms.Button
+    Friend WithEvents PanelButtons As System.Windows.Forms.Panel
+    Friend WithEvents FraAc As System.Windows.Forms.Panel
+    Friend WithEvents LblBranch As System.Windows.Forms.Label
+    Friend WithEvents LblBranchCap As System.Windows.Forms.Label
+    Friend WithEvents txtBranch As System.Windows.Forms.TextBox
+    Friend WithEvents DtpBdt As System.Windows.Forms.DateTimePicker
+    Friend WithEvents txtSupCode As System.Windows.Forms.TextBox
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents Label31 As System.Windows.Forms.Label
+    Friend WithEvents LblTin As System.Windows.Forms.TextBox
+    Friend WithEvents lblSuplier As System.Windows.Forms.TextBox
+    Friend WithEvents txtVouNo As System.Windows.Forms.TextBox
+    Friend WithEvents Panelgst As Panel
+    Friend WithEvents Label60 As Label
+    Friend WithEvents LblTotIgst As Label
+    Friend WithEvents Label67 As Label
+    Friend WithEvents Label46 As Label
+    Friend WithEvents LblTotCess As Label
+    Friend WithEvents Lbligst4 As Label
+    Friend WithEvents LblTotcess2 As Label
+    Friend WithEvents LblCess4 As Label
+    Friend WithEvents Lbligst3 As Label
+    Friend WithEvents LblCess24 As Label
+    Friend WithEvents LblCess3 As Label
+    Friend WithEvents Lbligst2 As Label
+    Friend WithEvents LblCess23 As Label
+    Friend WithEvents LblCess2 As Label
+    Friend WithEvents Lbligst1 As Label
+    Friend WithEvents LblCess22 As Label
+    Friend WithEvents LblCess1 As Label
+    Friend WithEvents Lbligst0 As Label
+    Friend WithEvents LblCess0 As Label
+    Friend WithEvents LblCess21 As Label
+    Friend WithEvents LblCess20 As Label
+    Friend WithEvents Label59 As Label
+    Friend WithEvents LblTotCgst As Label
+    Friend WithEvents LblCgst4 As Label
+    Friend WithEvents LblCgst3 As Label
+    Friend WithEvents LblCgst2 As Label
+    Friend WithEvents LblCgst1 As Label
+    Friend WithEvents LblCgst0 As Label
+    Friend WithEvents Label45 As Label
+    Friend WithEvents LblTotSgst As Label
+    Friend WithEvents LblSgst4 As Label
+    Friend WithEvents LblSgst3 As Label
+    Friend WithEvents LblSgst2 As Label
+    Friend WithEvents LblSgst1 As Label
+    Friend WithEvents LblSgst0 As Label
+    Friend WithEvents Label44 As Label
+    Friend WithEvents Label43 As Label
+    Friend WithEvents LblTotTxble As Label
+    Friend WithEvents LblTxble4 As Label
+    Friend WithEvents LblTxble3 As Label
+    Friend WithEvents LblTxble2 As Label
+    Friend WithEvents LblTxble1 As Label
+    Friend WithEvents LblTxble0 As Label
+End Class
+End Namespace

@@ -1,0 +1,460 @@
+Namespace allaNia
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class MTHPNL
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Dim MsSqlConnectionParameters2 As DevExpress.DataAccess.ConnectionParameters.MsSqlConnectionParameters = New DevExpress.DataAccess.ConnectionParameters.MsSqlConnectionParameters()
+        Dim StoredProcQuery2 As DevExpress.DataAccess.Sql.StoredProcQuery = New DevExpress.DataAccess.Sql.StoredProcQuery()
+        Dim QueryParameter6 As DevExpress.DataAccess.Sql.QueryParameter = New DevExpress.DataAccess.Sql.QueryParameter()
+        Dim QueryParameter7 As DevExpress.DataAccess.Sql.QueryParameter = New DevExpress.DataAccess.Sql.QueryParameter()
+        Dim QueryParameter8 As DevExpress.DataAccess.Sql.QueryParameter = New DevExpress.DataAccess.Sql.QueryParameter()
+        Dim QueryParameter9 As DevExpress.DataAccess.Sql.QueryParameter = New DevExpress.DataAccess.Sql.QueryParameter()
+        Dim QueryParameter10 As DevExpress.DataAccess.Sql.QueryParameter = New DevExpress.DataAccess.Sql.QueryParameter()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(MTHPNL))
+        Me.SqlDataSource1 = New DevExpress.DataAccess.Sql.SqlDataSource(Me.components)
+        Me.PivotGridField1 = New DevExpress.XtraPivotGrid.PivotGridField()
+        Me.PivotGridControl1 = New DevExpress.XtraPivotGrid.PivotGridControl()
+        Me.MskDtf = New System.Windows.Forms.DateTimePicker()
+        Me.MskDtt = New System.Windows.Forms.DateTimePicker()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.Label4 = New System.Windows.Forms.Label()
+        Me.Label5 = New System.Windows.Forms.Label()
+        Me.DbService1 = New allaNia.DBService.DBService()
+        Me.BtnPrint = New System.Windows.Forms.Button()
+        Me.BtnClose = New System.Windows.Forms.Button()
+        Me.BtnOk = New System.Windows.Forms.Button()
+        Me.BtnBrsearch = New System.Windows.Forms.Button()
+        Me.lblbr = New System.Windows.Forms.Label()
+        Me.LblBc = New System.Windows.Forms.Label()
+        Me.txtBc = New System.Windows.Forms.TextBox()
+        Me.FraSel = New System.Windows.Forms.GroupBox()
+        Me.BtnDone = New System.Windows.Forms.Button()
+        Me.ChkSel = New System.Windows.Forms.CheckBox()
+        Me.ListCom = New System.Windows.Forms.ListView()
+        Me.Nm = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
+        Me.Code = CType(New System.Windows.Forms.ColumnHeader(), System.Windows.Forms.ColumnHeader)
+        Me.LblStock = New System.Windows.Forms.Label()
+        CType(Me.PivotGridControl1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.FraSel.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'SqlDataSource1
+        '
+        Me.SqlDataSource1.ConnectionName = "localhost_sampledb_Connection 1"
+        MsSqlConnectionParameters2.AuthorizationType = DevExpress.DataAccess.ConnectionParameters.MsSqlAuthorizationType.Windows
+        MsSqlConnectionParameters2.DatabaseName = "sampledb"
+        MsSqlConnectionParameters2.ServerName = "dbhost.example"
+        Me.SqlDataSource1.ConnectionParameters = MsSqlConnectionParameters2
+        Me.SqlDataSource1.Name = "SqlDataSource1"
+        StoredProcQuery2.Name = "RPT_MTHSALE"
+        QueryParameter6.Name = "@DTF"
+        QueryParameter6.Type = GetType(String)
+        QueryParameter6.ValueInfo = "2021/01/01"
+        QueryParameter7.Name = "@DTT"
+        QueryParameter7.Type = GetType(String)
+        QueryParameter7.ValueInfo = "2021/12/31"
+        QueryParameter8.Name = "@BRCOD"
+        QueryParameter8.Type = GetType(String)
+        QueryParameter8.ValueInfo = "001"
+        QueryParameter9.Name = "@REPCOD"
+        QueryParameter9.Type = GetType(String)
+        QueryParameter10.Name = "@CUCOD"
+        QueryParameter10.Type = GetType(String)
+        StoredProcQuery2.Parameters.Add(QueryParameter6)
+        StoredProcQuery2.Parameters.Add(QueryParameter7)
+        StoredProcQuery2.Parameters.Add(QueryParameter8)
+        StoredProcQuery2.Parameters.Add(QueryParameter9)
+        StoredProcQuery2.Parameters.Add(QueryParameter10)
+        StoredProcQuery2.StoredProcName = "RPT_MTHSALE"
+        Me.SqlDataSource1.Queries.AddRange(New DevExpress.DataAccess.Sql.SqlQuery() {StoredProcQuery2})
+        Me.SqlDataSource1.ResultSchemaSerializable = resources.GetString("SqlDataSource1.ResultSchemaSerializable")
+        '
+        'PivotGridField1
+        '
+        Me.PivotGridField1.AreaIndex = 0
+        Me.PivotGridField1.FieldName = "RM_NM"
+        Me.PivotGridField1.Name = "PivotGridField1"
+        '
+        'PivotGridControl1
+        '
+        Me.PivotGridControl1.Appearance.Cell.BackColor = System.Drawing.Color.White
+        Me.PivotGridControl1.Appearance.Cell.BackColor2 = System.Drawing.Color.White
+        Me.PivotGridControl1.Appearance.Cell.Options.UseBackColor = True
+        Me.PivotGridControl1.Appearance.ColumnHeaderArea.BackColor = System.Drawing.Color.White
+        Me.PivotGridControl1.Appearance.ColumnHeaderArea.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold)
+        Me.PivotGridControl1.Appearance.ColumnHeaderArea.Options.UseBackColor = True
+        Me.PivotGridControl1.Appearance.ColumnHeaderArea.Options.UseFont = True
+        Me.PivotGridControl1.Appearance.CustomTotalCell.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold)
+        Me.PivotGridControl1.Appearance.CustomTotalCell.Options.UseFont = True
+        Me.PivotGridControl1.Appearance.DataHeaderArea.BackColor = System.Drawing.Color.PaleTurquoise
+        Me.PivotGridControl1.Appearance.DataHeaderArea.BackColor2 = System.Drawing.Color.White
+        Me.PivotGridControl1.Appearance.DataHeaderArea.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold)
+        Me.PivotGridControl1.Appearance.DataHeaderArea.Options.UseBackColor = True
+        Me.PivotGridControl1.Appearance.DataHeaderArea.Options.UseFont = True
+        Me.PivotGridControl1.Appearance.FieldHeader.BackColor = System.Drawing.Color.PaleTurquoise
+        Me.PivotGridControl1.Appearance.FieldHeader.BackColor2 = System.Drawing.Color.White
+        Me.PivotGridControl1.Appearance.FieldHeader.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold)
+        Me.PivotGridControl1.Appearance.FieldHeader.Options.UseBackColor = True
+        Me.PivotGridControl1.Appearance.FieldHeader.Options.UseFont = True
+        Me.PivotGridControl1.Appearance.FieldValueGrandTotal.BackColor = System.Drawing.Color.PaleTurquoise
+        Me.PivotGridControl1.Appearance.FieldValueGrandTotal.BackColor2 = System.Drawing.Color.White
+        Me.PivotGridControl1.Appearance.FieldValueGrandTotal.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold)
+        Me.PivotGridControl1.Appearance.FieldValueGrandTotal.Options.UseBackColor = True
+        Me.PivotGridControl1.Appearance.FieldValueGrandTotal.Options.UseFont = True
+        Me.PivotGridControl1.Appearance.FieldValueTotal.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold)
+        Me.PivotGridControl1.Appearance.FieldValueTotal.Options.UseFont = True
+        Me.PivotGridControl1.Appearance.FilterHeaderArea.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold)
+        Me.PivotGridControl1.Appearance.FilterHeaderArea.Options.UseFont = True
+        Me.PivotGridControl1.Appearance.GrandTotalCell.BackColor = System.Drawing.Color.PaleTurquoise
+        Me.PivotGridControl1.Appearance.GrandTotalCell.BackColor2 = System.Drawing.Color.White
+        Me.PivotGridControl1.Appearance.GrandTotalCell.Options.UseBackColor = True
+        Me.PivotGridControl1.Appearance.HeaderArea.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold)
+        Me.PivotGridControl1.Appearance.HeaderArea.Options.UseFont = True
+        Me.PivotGridControl1.Appearance.HeaderGroupLine.BackColor = System.Drawing.Color.PaleTurquoise
+        Me.PivotGridControl1.Appearance.HeaderGroupLine.BackColor2 = System.Drawing.Color.White
+        Me.PivotGridControl1.Appearance.HeaderGroupLine.Options.UseBackColor = True
+        Me.PivotGridControl1.Appearance.RowHeaderArea.BackColor = System.Drawing.Color.PaleTurquoise
+        Me.PivotGridControl1.Appearance.RowHeaderArea.BackColor2 = System.Drawing.Color.White
+        Me.PivotGridControl1.Appearance.RowHeaderArea.Options.UseBackColor = True
+        Me.PivotGridControl1.Location = New System.Drawing.Point(13, 70)
+        Me.PivotGridControl1.Name = "PivotGridControl1"
+        Me.PivotGridControl1.Size = New System.Drawing.Size(1131, 227)
+        Me.PivotGridControl1.TabIndex = 20
+        '
+        'MskDtf
+        '
+        Me.MskDtf.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.MskDtf.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
+        Me.MskDtf.Location = New System.Drawing.Point(378, 9)
+        Me.MskDtf.Name = "MskDtf"
+        Me.MskDtf.Size = New System.Drawing.Size(110, 22)
+        Me.MskDtf.TabIndex = 1
+        '
+        'MskDtt
+        '
+        Me.MskDtt.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.MskDtt.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
+        Me.MskDtt.Location = New System.Drawing.Point(525, 9)
+        Me.MskDtt.Name = "MskDtt"
+        Me.MskDtt.Size = New System.Drawing.Size(110, 22)
+        Me.MskDtt.TabIndex = 2
+        '
+        'Label2
+        '
+        Me.Label2.AutoSize = True
+        Me.Label2.BackColor = System.Drawing.Color.Transparent
+        Me.Label2.Font = New System.Drawing.Font("Calibri", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label2.ForeColor = System.Drawing.Color.White
+        Me.Label2.Location = New System.Drawing.Point(494, 11)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(25, 19)
+        Me.Label2.TabIndex = 359
+        Me.Label2.Text = "To"
+        Me.Label2.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'Label4
+        '
+        Me.Label4.AutoSize = True
+        Me.Label4.BackColor = System.Drawing.Color.Transparent
+        Me.Label4.Font = New System.Drawing.Font("Calibri", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label4.ForeColor = System.Drawing.Color.White
+        Me.Label4.Location = New System.Drawing.Point(330, 10)
+        Me.Label4.Name = "Label4"
+        Me.Label4.Size = New System.Drawing.Size(44, 19)
+        Me.Label4.TabIndex = 358
+        Me.Label4.Text = "From"
+        Me.Label4.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'Label5
+        '
+        Me.Label5.AutoSize = True
+        Me.Label5.BackColor = System.Drawing.Color.Transparent
+        Me.Label5.Font = New System.Drawing.Font("Calibri", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label5.ForeColor = System.Drawing.Color.White
+        Me.Label5.Location = New System.Drawing.Point(496, 7)
+        Me.Label5.Name = "Label5"
+        Me.Label5.Size = New System.Drawing.Size(25, 19)
+        Me.Label5.TabIndex = 359
+        Me.Label5.Text = "To"
+        Me.Label5.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'DbService1
+        '
+        Me.DbService1.Url = "http://localhost:64461/WebService.asmx"
+        Me.DbService1.UseDefaultCredentials = True
+        '
+        'BtnPrint
+        '
+        Me.BtnPrint.BackColor = System.Drawing.Color.FromArgb(CType(CType(55, Byte), Integer), CType(CType(152, Byte), Integer), CType(CType(221, Byte), Integer))
+        Me.BtnPrint.FlatAppearance.BorderColor = System.Drawing.Color.White
+        Me.BtnPrint.FlatAppearance.MouseDownBackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(128, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.BtnPrint.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Red
+        Me.BtnPrint.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.BtnPrint.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.BtnPrint.ForeColor = System.Drawing.Color.White
+        Me.BtnPrint.Image = CType(resources.GetObject("BtnPrint.Image"), System.Drawing.Image)
+        Me.BtnPrint.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.BtnPrint.Location = New System.Drawing.Point(724, 7)
+        Me.BtnPrint.Name = "BtnPrint"
+        Me.BtnPrint.Size = New System.Drawing.Size(61, 31)
+        Me.BtnPrint.TabIndex = 11
+        Me.BtnPrint.Text = "Print"
+        Me.BtnPrint.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.BtnPrint.UseVisualStyleBackColor = False
+        '
+        'BtnClose
+        '
+        Me.BtnClose.BackColor = System.Drawing.Color.FromArgb(CType(CType(55, Byte), Integer), CType(CType(152, Byte), Integer), CType(CType(221, Byte), Integer))
+        Me.BtnClose.FlatAppearance.BorderColor = System.Drawing.Color.White
+        Me.BtnClose.FlatAppearance.MouseDownBackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(128, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.BtnClose.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Red
+        Me.BtnClose.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.BtnClose.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.BtnClose.ForeColor = System.Drawing.Color.White
+        Me.BtnClose.Image = CType(resources.GetObject("BtnClose.Image"), System.Drawing.Image)
+        Me.BtnClose.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.BtnClose.Location = New System.Drawing.Point(791, 7)
+        Me.BtnClose.Name = "BtnClose"
+        Me.BtnClose.Size = New System.Drawing.Size(61, 31)
+        Me.BtnClose.TabIndex = 12
+        Me.BtnClose.Text = "Close"
+        Me.BtnClose.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.BtnClose.UseVisualStyleBackColor = False
+        '
+        'BtnOk
+        '
+        Me.BtnOk.BackColor = System.Drawing.Color.FromArgb(CType(CType(55, Byte), Integer), CType(CType(152, Byte), Integer), CType(CType(221, Byte), Integer))
+        Me.BtnOk.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Center
+        Me.BtnOk.FlatAppearance.BorderColor = System.Drawing.Color.White
+        Me.BtnOk.FlatAppearance.MouseDownBackColor = System.Drawing.Color.OliveDrab
+        Me.BtnOk.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Teal
+        Me.BtnOk.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.BtnOk.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.BtnOk.ForeColor = System.Drawing.Color.White
+        Me.BtnOk.Image = CType(resources.GetObject("BtnOk.Image"), System.Drawing.Image)
+        Me.BtnOk.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.BtnOk.Location = New System.Drawing.Point(657, 7)
+        Me.BtnOk.Name = "BtnOk"
+        Me.BtnOk.Size = New System.Drawing.Size(61, 31)
+        Me.BtnOk.TabIndex = 10
+        Me.BtnOk.Text = "Show"
+        Me.BtnOk.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.BtnOk.UseVisualStyleBackColor = False
+        '
+        'BtnBrsearch
+        '
+        Me.BtnBrsearch.BackColor = System.Drawing.Color.Transparent
+        Me.BtnBrsearch.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.BtnBrsearch.CausesValidation = False
+        Me.BtnBrsearch.FlatStyle = System.Windows.Forms.FlatStyle.Popup
+        Me.BtnBrsearch.Font = New System.Drawing.Font("Calibri", 12.0!, System.Drawing.FontStyle.Bold)
+        Me.BtnBrsearch.ForeColor = System.Drawing.Color.White
+        Me.BtnBrsearch.Image = CType(resources.GetObject("BtnBrsearch.Image"), System.Drawing.Image)
+        Me.BtnBrsearch.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.BtnBrsearch.Location = New System.Drawing.Point(77, 12)
+        Me.BtnBrsearch.Name = "BtnBrsearch"
+        Me.BtnBrsearch.Size = New System.Drawing.Size(31, 22)
+        Me.BtnBrsearch.TabIndex = 386
+        Me.BtnBrsearch.TabStop = False
+        Me.BtnBrsearch.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.BtnBrsearch.UseVisualStyleBackColor = False
+        Me.BtnBrsearch.Visible = False
+        '
+        'lblbr
+        '
+        Me.lblbr.AutoSize = True
+        Me.lblbr.Font = New System.Drawing.Font("Arial", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblbr.ForeColor = System.Drawing.Color.White
+        Me.lblbr.Location = New System.Drawing.Point(22, 14)
+        Me.lblbr.Name = "lblbr"
+        Me.lblbr.Size = New System.Drawing.Size(53, 16)
+        Me.lblbr.TabIndex = 385
+        Me.lblbr.Text = "Branch:"
+        Me.lblbr.Visible = False
+        '
+        'LblBc
+        '
+        Me.LblBc.BackColor = System.Drawing.Color.AliceBlue
+        Me.LblBc.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.LblBc.Font = New System.Drawing.Font("Calibri", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LblBc.Location = New System.Drawing.Point(107, 11)
+        Me.LblBc.Name = "LblBc"
+        Me.LblBc.Size = New System.Drawing.Size(203, 20)
+        Me.LblBc.TabIndex = 384
+        Me.LblBc.Visible = False
+        '
+        'txtBc
+        '
+        Me.txtBc.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.txtBc.Font = New System.Drawing.Font("Calibri", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtBc.Location = New System.Drawing.Point(70, 8)
+        Me.txtBc.MaxLength = 3
+        Me.txtBc.Name = "txtBc"
+        Me.txtBc.Size = New System.Drawing.Size(38, 23)
+        Me.txtBc.TabIndex = 387
+        Me.txtBc.TabStop = False
+        Me.txtBc.Visible = False
+        '
+        'FraSel
+        '
+        Me.FraSel.BackColor = System.Drawing.Color.Transparent
+        Me.FraSel.BackgroundImageLayout = System.Windows.Forms.ImageLayout.None
+        Me.FraSel.Controls.Add(Me.BtnDone)
+        Me.FraSel.Controls.Add(Me.ChkSel)
+        Me.FraSel.Controls.Add(Me.ListCom)
+        Me.FraSel.Controls.Add(Me.LblStock)
+        Me.FraSel.Location = New System.Drawing.Point(12, 62)
+        Me.FraSel.Name = "FraSel"
+        Me.FraSel.Size = New System.Drawing.Size(393, 363)
+        Me.FraSel.TabIndex = 388
+        Me.FraSel.TabStop = False
+        Me.FraSel.Visible = False
+        '
+        'BtnDone
+        '
+        Me.BtnDone.BackColor = System.Drawing.Color.FromArgb(CType(CType(55, Byte), Integer), CType(CType(152, Byte), Integer), CType(CType(221, Byte), Integer))
+        Me.BtnDone.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Center
+        Me.BtnDone.FlatAppearance.BorderColor = System.Drawing.Color.White
+        Me.BtnDone.FlatAppearance.MouseDownBackColor = System.Drawing.Color.OliveDrab
+        Me.BtnDone.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Teal
+        Me.BtnDone.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.BtnDone.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.BtnDone.ForeColor = System.Drawing.Color.White
+        Me.BtnDone.Image = My.Resources.Resources.check
+        Me.BtnDone.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.BtnDone.Location = New System.Drawing.Point(258, 333)
+        Me.BtnDone.Name = "BtnDone"
+        Me.BtnDone.Size = New System.Drawing.Size(61, 25)
+        Me.BtnDone.TabIndex = 265
+        Me.BtnDone.Text = "Done"
+        Me.BtnDone.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.BtnDone.UseVisualStyleBackColor = False
+        '
+        'ChkSel
+        '
+        Me.ChkSel.AutoSize = True
+        Me.ChkSel.ForeColor = System.Drawing.Color.White
+        Me.ChkSel.Location = New System.Drawing.Point(161, 340)
+        Me.ChkSel.Name = "ChkSel"
+        Me.ChkSel.Size = New System.Drawing.Size(70, 17)
+        Me.ChkSel.TabIndex = 264
+        Me.ChkSel.Text = "Select All"
+        Me.ChkSel.UseVisualStyleBackColor = True
+        '
+        'ListCom
+        '
+        Me.ListCom.CheckBoxes = True
+        Me.ListCom.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.Nm, Me.Code})
+        Me.ListCom.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.ListCom.FullRowSelect = True
+        Me.ListCom.GridLines = True
+        Me.ListCom.HeaderStyle = System.Windows.Forms.ColumnHeaderStyle.Nonclickable
+        Me.ListCom.Location = New System.Drawing.Point(6, 3)
+        Me.ListCom.Name = "ListCom"
+        Me.ListCom.Size = New System.Drawing.Size(387, 328)
+        Me.ListCom.Sorting = System.Windows.Forms.SortOrder.Ascending
+        Me.ListCom.TabIndex = 3
+        Me.ListCom.UseCompatibleStateImageBehavior = False
+        Me.ListCom.View = System.Windows.Forms.View.Details
+        '
+        'Nm
+        '
+        Me.Nm.Text = "Name"
+        Me.Nm.Width = 300
+        '
+        'Code
+        '
+        Me.Code.Text = "Code"
+        Me.Code.Width = 100
+        '
+        'LblStock
+        '
+        Me.LblStock.AutoSize = True
+        Me.LblStock.BackColor = System.Drawing.Color.AliceBlue
+        Me.LblStock.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.LblStock.Font = New System.Drawing.Font("Calibri", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LblStock.ForeColor = System.Drawing.Color.DimGray
+        Me.LblStock.Location = New System.Drawing.Point(125, 184)
+        Me.LblStock.Name = "LblStock"
+        Me.LblStock.Size = New System.Drawing.Size(2, 21)
+        Me.LblStock.TabIndex = 100
+        Me.LblStock.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        '
+        'MTHPNL
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.BackColor = System.Drawing.Color.MidnightBlue
+        Me.CausesValidation = False
+        Me.ClientSize = New System.Drawing.Size(1022, 487)
+        Me.Controls.Add(Me.FraSel)
+        Me.Controls.Add(Me.BtnBrsearch)
+        Me.Controls.Add(Me.lblbr)
+        Me.Controls.Add(Me.LblBc)
+        Me.Controls.Add(Me.Label5)
+        Me.Controls.Add(Me.Label2)
+        Me.Controls.Add(Me.Label4)
+        Me.Controls.Add(Me.BtnPrint)
+        Me.Controls.Add(Me.BtnClose)
+        Me.Controls.Add(Me.BtnOk)
+        Me.Controls.Add(Me.MskDtf)
+        Me.Controls.Add(Me.MskDtt)
+        Me.Controls.Add(Me.PivotGridControl1)
+        Me.Controls.Add(Me.txtBc)
+        Me.Margin = New System.Windows.Forms.Padding(2)
+        Me.Name = "MTHPNL"
+        Me.Text = "Monthwisee P&L"
+        CType(Me.PivotGridControl1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.FraSel.ResumeLayout(False)
+        Me.FraSel.PerformLayout()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+
+    Friend WithEvents SqlDataSource1 As DevExpress.DataAccess.Sql.SqlDataSource
+    Friend WithEvents PivotGridControl1 As DevExpress.XtraPivotGrid.PivotGridControl
+    Friend WithEvents BtnPrint As System.Windows.Forms.Button
+    Friend WithEvents BtnClose As System.Windows.Forms.Button
+    Friend WithEvents BtnOk As System.Windows.Forms.Button
+    Friend WithEvents MskDtf As System.Windows.Forms.DateTimePicker
+    Friend WithEvents MskDtt As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents DbService1 As allaNia.DBService.DBService
+    Friend WithEvents BtnBrsearch As System.Windows.Forms.Button
+    Friend WithEvents lblbr As System.Windows.Forms.Label
+    Friend WithEvents LblBc As System.Windows.Forms.Label
+    Private WithEvents PivotGridField1 As DevExpress.XtraPivotGrid.PivotGridField
+    Friend WithEvents txtBc As System.Windows.Forms.TextBox
+    Friend WithEvents FraSel As System.Windows.Forms.GroupBox
+    Friend WithEvents BtnDone As System.Windows.Forms.Button
+    Friend WithEvents ChkSel As System.Windows.Forms.CheckBox
+    Friend WithEvents ListCom As System.Windows.Forms.ListView
+    Friend WithEvents Nm As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Code As System.Windows.Forms.ColumnHeader
+    Friend WithEvents LblStock As System.Windows.Forms.Label
+End Class
+End Namespace

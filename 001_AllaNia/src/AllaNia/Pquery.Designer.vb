@@ -1,0 +1,76 @@
+Namespace allaNia
+Partial Class Pquery
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents txtbarcode As System.Windows.Forms.TextBox
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents lblcategory As System.Windows.Forms.Label
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents lblgeneric As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents lblcompany As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents LblProduct As System.Windows.Forms.Label
+    Friend WithEvents BtnSearch As System.Windows.Forms.Button
+    Friend WithEvents txtcode As System.Windows.Forms.TextBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents PanelMain As System.Windows.Forms.Panel
+    Friend WithEvents DgvRpt As System.Windows.Forms.DataGridView
+    Friend WithEvents PanelBottom As System.Windows.Forms.Panel
+    Friend WithEvents btnexit As System.Windows.Forms.Button
+    Friend WithEvents BtnPrint As System.Windows.Forms.Button
+    Friend WithEvents BtnGenerate As System.Windows.Forms.Button
+    Friend WithEvents TxtRate3 As System.Windows.Forms.TextBox
+    Friend WithEvents TxtRate2 As System.Windows.Forms.TextBox
+    Friend WithEvents LblStock3 As System.Windows.Forms.Label
+    Friend WithEvents LblStock2 As System.Windows.Forms.Label
+    Friend WithEvents Label36 As System.Windows.Forms.Label
+    Friend WithEvents Label35 As System.Windows.Forms.Label
+    Friend WithEvents CmbPack3 As System.Windows.Forms.ComboBox
+    Friend WithEvents CmbPacak2 As System.Windows.Forms.ComboBox
+    Friend WithEvents txtqty2 As System.Windows.Forms.TextBox
+    Friend WithEvents txtqty1 As System.Windows.Forms.TextBox
+    Friend WithEvents LblStock1 As System.Windows.Forms.Label
+    Friend WithEvents LblMrp As System.Windows.Forms.Label
+    Friend WithEvents CmbSpac1 As System.Windows.Forms.ComboBox
+    Friend WithEvents txtsalespack As System.Windows.Forms.TextBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Lblstax As System.Windows.Forms.Label
+    Friend WithEvents TxtStax As System.Windows.Forms.TextBox
+    Friend WithEvents TxtPtax As System.Windows.Forms.TextBox
+    Friend WithEvents Lblptax As System.Windows.Forms.Label
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents cmbsch As System.Windows.Forms.ComboBox
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents TxtMaxlevel As System.Windows.Forms.TextBox
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents TxtMinlev As System.Windows.Forms.TextBox
+    Friend WithEvents txtorderlevel As System.Windows.Forms.TextBox
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents TxtMarg As System.Windows.Forms.TextBox
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents TxtInvRate As System.Windows.Forms.TextBox
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents txtmrp As System.Windows.Forms.TextBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents txtbyrate As System.Windows.Forms.TextBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Btnsub As System.Windows.Forms.Button
+    Friend WithEvents BtnSuppliers As System.Windows.Forms.Button
+    Friend WithEvents BtnRct As System.Windows.Forms.Button
+    Friend WithEvents BtnSales As System.Windows.Forms.Button
+    Friend WithEvents BtnGp As System.Windows.Forms.Button
+    Friend WithEvents AlteaPanel3 As System.Windows.Forms.Panel
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents AlteaPanel4 As System.Windows.Forms.Panel
+    Friend WithEvents PanelControl1 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents TxtCrt As System.Windows.Forms.TextBox
+    Friend WithEvents PnlTrn As System.Windows.Forms.Panel
+    Friend WithEvents GridControl1 As DevExpress.XtraGrid.GridControl
+    Friend WithEvents LedView As DevExpress.XtraGrid.Views.Grid.GridView
+End Class
+End Namespace

@@ -1,0 +1,77 @@
+Namespace allaNia
+Partial Class Purchase
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label33 As System.Windows.Forms.Label
+    Friend WithEvents Label34 As System.Windows.Forms.Label
+    Friend WithEvents Label35 As System.Windows.Forms.Label
+    Friend WithEvents Label36 As System.Windows.Forms.Label
+    Friend WithEvents BtnSclose As System.Windows.Forms.Button
+    Friend WithEvents BtnSsave As System.Windows.Forms.Button
+    Friend WithEvents Panelgst As System.Windows.Forms.Panel
+    Friend WithEvents Label60 As System.Windows.Forms.Label
+    Friend WithEvents LblTotIgst As System.Windows.Forms.Label
+    Friend WithEvents Label67 As System.Windows.Forms.Label
+    Friend WithEvents Label46 As System.Windows.Forms.Label
+    Friend WithEvents LblTotCess As System.Windows.Forms.Label
+    Friend WithEvents Lbligst4 As System.Windows.Forms.Label
+    Friend WithEvents LblTotcess2 As System.Windows.Forms.Label
+    Friend WithEvents LblCess4 As System.Windows.Forms.Label
+    Friend WithEvents Lbligst3 As System.Windows.Forms.Label
+    Friend WithEvents LblCess24 As System.Windows.Forms.Label
+    Friend WithEvents LblCess3 As System.Windows.Forms.Label
+    Friend WithEvents Lbligst2 As System.Windows.Forms.Label
+    Friend WithEvents LblCess23 As System.Windows.Forms.Label
+    Friend WithEvents LblCess2 As System.Windows.Forms.Label
+    Friend WithEvents Lbligst1 As System.Windows.Forms.Label
+    Friend WithEvents LblCess22 As System.Windows.Forms.Label
+    Friend WithEvents LblCess1 As System.Windows.Forms.Label
+    Friend WithEvents Lbligst0 As System.Windows.Forms.Label
+    Friend WithEvents LblCess0 As System.Windows.Forms.Label
+    Friend WithEvents LblCess21 As System.Windows.Forms.Label
+    Friend WithEvents LblCess20 As System.Windows.Forms.Label
+    Friend WithEvents Label59 As System.Windows.Forms.Label
+    Friend WithEvents LblTotCgst As System.Windows.Forms.Label
+    Friend WithEvents LblCgst4 As System.Windows.Forms.Label
+    Friend WithEvents LblCgst3 As System.Windows.Forms.Label
+    Friend WithEvents LblCgst2 As System.Windows.Forms.Label
+    Friend WithEvents LblCgst1 As System.Windows.Forms.Label
+    Friend WithEvents LblCgst0 As System.Windows.Forms.Label
+    Friend WithEvents Label45 As System.Windows.Forms.Label
+    Friend WithEvents LblTotSgst As System.Windows.Forms.Label
+    Friend WithEvents LblSgst4 As System.Windows.Forms.Label
+    Friend WithEvents LblSgst3 As System.Windows.Forms.Label
+    Friend WithEvents LblSgst2 As System.Windows.Forms.Label
+    Friend WithEvents LblSgst1 As System.Windows.Forms.Label
+    Friend WithEvents LblSgst0 As System.Windows.Forms.Label
+    Friend WithEvents Label44 As System.Windows.Forms.Label
+    Friend WithEvents Label43 As System.Windows.Forms.Label
+    Friend WithEvents LblTotTxble As System.Windows.Forms.Label
+    Friend WithEvents LblTxble4 As System.Windows.Forms.Label
+    Friend WithEvents LblTxble3 As System.Windows.Forms.Label
+    Friend WithEvents LblTxble2 As System.Windows.Forms.Label
+    Friend WithEvents LblTxble1 As System.Windows.Forms.Label
+    Friend WithEvents LblTxble0 As System.Windows.Forms.Label
+    Friend WithEvents Label42 As System.Windows.Forms.Label
+    Friend WithEvents Label41 As System.Windows.Forms.Label
+    Friend WithEvents Label40 As System.Windows.Forms.Label
+    Friend WithEvents Label39 As System.Windows.Forms.Label
+    Friend WithEvents Label37 As System.Windows.Forms.Label
+    Friend WithEvents Label38 As System.Windows.Forms.Label
+    Friend WithEvents DgvPack As System.Windows.Forms.DataGridView
+    Friend WithEvents ErrMsg As System.Windows.Forms.ErrorProvider
+    Friend WithEvents DbService1 As allaNia.DBService.DBService
+    Friend WithEvents TxtPc As System.Windows.Forms.TextBox
+    Friend WithEvents LblError As System.Windows.Forms.Label
+    Friend WithEvents LblGrn As System.Windows.Forms.Label
+    Friend WithEvents FraImport As System.Windows.Forms.GroupBox
+    Friend WithEvents CmbCtyp As System.Windows.Forms.ComboBox
+    Friend WithEvents CmdImpclose As System.Windows.Forms.Button
+    Friend WithEvents CmdIok As System.Windows.Forms.Button
+    Friend WithEvents TxtIbno As System.Windows.Forms.TextBox
+    Friend WithEvents Label48 As System.Windows.Forms.Label
+    Friend WithEvents LblBrfrom As System.Windows.Forms.Label
+    Friend WithEvents TxtBrFrom As System.Windows.Forms.TextBox
+    Friend WithEvents Label49 As System.Windows.Forms.Label
+End Class
+End Namespace

@@ -1,0 +1,75 @@
+Namespace allaNia
+Partial Class Settings
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents TxtLinestobeprinted As System.Windows.Forms.TextBox
+    Friend WithEvents TxtTotalLines As System.Windows.Forms.TextBox
+    Friend WithEvents TxtPrinterName As System.Windows.Forms.TextBox
+    Friend WithEvents TxtTopMargin As System.Windows.Forms.TextBox
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents CmbSalesSummary As System.Windows.Forms.ComboBox
+    Friend WithEvents ToggleSettings As System.Windows.Forms.TabControl
+    Friend WithEvents Printer As System.Windows.Forms.TabPage
+    Friend WithEvents CmbMultiVoucher As System.Windows.Forms.ComboBox
+    Friend WithEvents CmbSkipafterAC As System.Windows.Forms.ComboBox
+    Friend WithEvents CmbVouRef As System.Windows.Forms.ComboBox
+    Friend WithEvents CmbSkipafterGrou As System.Windows.Forms.ComboBox
+    Friend WithEvents CmbLineSpace As System.Windows.Forms.ComboBox
+    Friend WithEvents CmbCollectionsummary As System.Windows.Forms.ComboBox
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents General As System.Windows.Forms.TabPage
+    Friend WithEvents Code As System.Windows.Forms.TabPage
+    Friend WithEvents Others As System.Windows.Forms.TabPage
+    Friend WithEvents TxtDefaultBranch As System.Windows.Forms.TextBox
+    Friend WithEvents TxtBackdays As System.Windows.Forms.TextBox
+    Friend WithEvents DtpAcEndDate As System.Windows.Forms.DateTimePicker
+    Friend WithEvents DtpAcStartDate As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents Lbldefltbranch As System.Windows.Forms.TextBox
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents Cmbprofitcenter As System.Windows.Forms.ComboBox
+    Friend WithEvents CmbBranchAccounting As System.Windows.Forms.ComboBox
+    Friend WithEvents CmbBPayment As System.Windows.Forms.ComboBox
+    Friend WithEvents CmbDisinbill As System.Windows.Forms.ComboBox
+    Friend WithEvents CmbBoutStanding As System.Windows.Forms.ComboBox
+    Friend WithEvents CmbFreeinBill As System.Windows.Forms.ComboBox
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents TxtSundryCreditorsGroup As System.Windows.Forms.TextBox
+    Friend WithEvents TxtPurchasesGroup As System.Windows.Forms.TextBox
+    Friend WithEvents TxtCashGroup As System.Windows.Forms.TextBox
+    Friend WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents TxtDiscountCode As System.Windows.Forms.TextBox
+    Friend WithEvents TxtSalesGroup As System.Windows.Forms.TextBox
+    Friend WithEvents TxtCashCode As System.Windows.Forms.TextBox
+    Friend WithEvents Lblchgcode As System.Windows.Forms.TextBox
+    Friend WithEvents Lblsdbts As System.Windows.Forms.TextBox
+    Friend WithEvents Lblbankbalances As System.Windows.Forms.TextBox
+    Friend WithEvents Lbldiscode As System.Windows.Forms.TextBox
+    Friend WithEvents Lblsales As System.Windows.Forms.TextBox
+    Friend WithEvents Lblcash As System.Windows.Forms.TextBox
+    Friend WithEvents Lblscrds As System.Windows.Forms.TextBox
+    Friend WithEvents Lblpurchases As System.Windows.Forms.TextBox
+    Friend WithEvents Lblcashinhand As System.Windows.Forms.TextBox
+    Friend WithEvents Label30 As System.Windows.Forms.Label
+    Friend WithEvents Label31 As System.Windows.Forms.Label
+    Friend WithEvents txtchargescode As System.Windows.Forms.TextBox
+End Class
+End Namespace

@@ -1,0 +1,75 @@
+Namespace allaNia
+Partial Class Settings
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents TxtSundryDebtorsGroup As System.Windows.Forms.TextBox
+    Friend WithEvents TxtBankGroup As System.Windows.Forms.TextBox
+    Friend WithEvents Label33 As System.Windows.Forms.Label
+    Friend WithEvents Label34 As System.Windows.Forms.Label
+    Friend WithEvents Label35 As System.Windows.Forms.Label
+    Friend WithEvents Label36 As System.Windows.Forms.Label
+    Friend WithEvents Label37 As System.Windows.Forms.Label
+    Friend WithEvents Label32 As System.Windows.Forms.Label
+    Friend WithEvents TxtTemPdir As System.Windows.Forms.TextBox
+    Friend WithEvents Loyalty As System.Windows.Forms.TabPage
+    Friend WithEvents Btnbrowse As System.Windows.Forms.Button
+    Friend WithEvents CmdExit As System.Windows.Forms.Button
+    Friend WithEvents CmdSave As System.Windows.Forms.Button
+    Friend WithEvents OpenFileDialog1 As OpenFileDialog
+    Friend WithEvents DbService1 As allaNia.DBService.DBService
+    Friend WithEvents Label14 As Label
+    Friend WithEvents CmbTax As ComboBox
+    Friend WithEvents Label3 As Label
+    Friend WithEvents CmbGod As ComboBox
+    Friend WithEvents CmbClstk As ComboBox
+    Friend WithEvents Label20 As Label
+    Friend WithEvents CmbAdhoc As ComboBox
+    Friend WithEvents Label26 As Label
+    Friend WithEvents Label29 As Label
+    Friend WithEvents ComboBox1 As ComboBox
+    Friend WithEvents CmbLL As ComboBox
+    Friend WithEvents Label38 As Label
+    Friend WithEvents Txtqtydec As TextBox
+    Friend WithEvents Label39 As Label
+    Friend WithEvents TxtRouoff As TextBox
+    Friend WithEvents Label40 As Label
+    Friend WithEvents CmbQrcode As ComboBox
+    Friend WithEvents Label41 As Label
+    Friend WithEvents CmbPartNo As ComboBox
+    Friend WithEvents Label42 As Label
+    Friend WithEvents cmbBackdt As ComboBox
+    Friend WithEvents Label43 As Label
+    Friend WithEvents Label44 As Label
+    Friend WithEvents CmbCdis As ComboBox
+    Friend WithEvents TxtMaxDisamt As TextBox
+    Friend WithEvents Label46 As Label
+    Friend WithEvents TxtMaxcashdisper As TextBox
+    Friend WithEvents Label45 As Label
+    Friend WithEvents LblliaGc As TextBox
+    Friend WithEvents TxtLiaGc As TextBox
+    Friend WithEvents Label49 As Label
+    Friend WithEvents LblAssGc As TextBox
+    Friend WithEvents TxtCuassGc As TextBox
+    Friend WithEvents Label48 As Label
+    Friend WithEvents LblCapGc As TextBox
+    Friend WithEvents TxtCapGc As TextBox
+    Friend WithEvents Label47 As Label
+    Friend WithEvents TxtSpos As TextBox
+    Friend WithEvents Label50 As Label
+    Friend WithEvents Label51 As Label
+    Friend WithEvents CmbMultiCost As ComboBox
+    Friend WithEvents TxtJobCod As TextBox
+    Friend WithEvents LblJobcod As TextBox
+    Friend WithEvents Label52 As Label
+    Friend WithEvents Cmbsupmust As ComboBox
+    Friend WithEvents Label54 As Label
+    Friend WithEvents TxtPovalidity As TextBox
+    Friend WithEvents Label53 As Label
+    Friend WithEvents Txtmarg As TextBox
+    Friend WithEvents Label55 As Label
+    Friend WithEvents Label57 As Label
+    Friend WithEvents TxtClcode As TextBox
+    Friend WithEvents LblClcode As TextBox
+    Friend WithEvents Label56 As Label
+End Class
+End Namespace

@@ -1,0 +1,13 @@
+namespace AllaNia.UserControls {
+    
+    
+    /// <summary>
+    /// ActivityHeader
+    /// </summary>
+    public partial class ActivityHeader : System.Windows.Controls.UserControl {
+        
+        public ActivityHeader() {
+            InitializeComponent();
+        }
+    }
+}

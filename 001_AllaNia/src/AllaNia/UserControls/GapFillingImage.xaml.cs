@@ -1,0 +1,11 @@
+using System.Windows.Controls;
+namespace AllaNia.UserControls
+{
+    public partial class GapFillingImage : UserControl
+    {
+        public GapFillingImage()
+        {
+            InitializeComponent();
+        }
+    }
+}
