@@ -1,0 +1,37 @@
+Option Strict On
+Option Explicit On
+
+Namespace My
+
+    'The program's settings (My.Settings). Values come from allaNia.exe.config, with the defaults below.
+    Partial Friend NotInheritable Class MySettings
+        Inherits Global.System.Configuration.ApplicationSettingsBase
+
+        Private Shared defaultInstance As MySettings = CType(Global.System.Configuration.ApplicationSettingsBase.Synchronized(New MySettings()), MySettings)
+
+        Public Shared ReadOnly Property [Default]() As MySettings
+            Get
+                Return defaultInstance
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),
+         Global.System.Configuration.SpecialSettingAttribute(Global.System.Configuration.SpecialSetting.WebServiceUrl),
+         Global.System.Configuration.DefaultSettingValueAttribute("http://127.0.0.1:8085/DBService.asmx")>
+        Public ReadOnly Property WebServiceTest_DBService_DBService() As String
+            Get
+                Return CType(Me("WebServiceTest_DBService_DBService"), String)
+            End Get
+        End Property
+    End Class
+
+    <Global.Microsoft.VisualBasic.HideModuleNameAttribute()>
+    Friend Module MySettingsProperty
+        <Global.System.ComponentModel.Design.HelpKeywordAttribute("My.Settings")>
+        Friend ReadOnly Property Settings() As Global.My.MySettings
+            Get
+                Return Global.My.MySettings.Default
+            End Get
+        End Property
+    End Module
+End Namespace
