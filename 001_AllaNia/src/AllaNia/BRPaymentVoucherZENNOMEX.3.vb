@@ -217,7 +217,7 @@ NextBill:
     ''' Fills DgvOut the same way as Get_Bills: saved adjustments first, then outstanding bills
     ''' merged in.
     ''' </summary>
-    Private Sub Get_OutBills(ByVal Slno As Integer, ByVal Code As String, ByVal Bc As String, ByVal Acid As Double, ByVal brid As Double)
+    Private Sub Get_OutBills(ByVal Slno As Integer, ByVal Code As String, ByVal Bc As String, ByVal Acid As Double, Optional ByVal brid As Double = 0)
         Dim Rtbilldt As New DataTable
         ClearOutgrid()
         Try

@@ -17,14 +17,14 @@ Partial Public Class JOBISSUE
         Dim Str As String
         Dim SelCode As Double
         SelCode = KtFlex1.Row
-        If e.keyCode = vbKeyF1 Then
+        If e.keyCode = Keys.F1 Then
             ' F1 prints only when the net total is non-zero.
             If Val(LblNet.Text) <> 0 Then
                 Call BtnPrint_Click(Me, Nothing)
                 Exit Sub
             End If
         End If
-        If e.keyCode = vbKeyF2 Then
+        If e.keyCode = Keys.F2 Then
             KtFlex1.CtlText = KtFlex1.TextMatrix(KtFlex1.Row, KtFlex1.Col)
             Str = LCase(KtFlex1.CtlText)
             KtFlex1.Edit = True
@@ -53,7 +53,7 @@ Partial Public Class JOBISSUE
             Exit Sub
         End If
 
-        If e.keyCode = vbKeyF3 Then
+        If e.keyCode = Keys.F3 Then
             ' F3 searches only from the code column. LblError carries the text into the search and
             ' the result back out.
             If KtFlex1.Col = 1 Then
@@ -70,7 +70,7 @@ Partial Public Class JOBISSUE
             End If
             Exit Sub
         End If
-        If e.keyCode = vbKeyF8 Then
+        If e.keyCode = Keys.F8 Then
             ' F8 needs a code on the row. It shows stock for that product and moves focus to the
             ' stock grid.
             If Len(Trim(KtFlex1.TextMatrix(KtFlex1.Row, 1))) <> 0 Then

@@ -560,7 +560,7 @@ L0:
             MessageBox.Show("Can not open connection ! ")
         End Try
     End Sub
-    Public Function XMLToDataSet(ByVal xmlStr As String, ByVal schemaFile As String) As DataSet
+    Public Function XMLToDataSet(ByVal xmlStr As String, Optional ByVal schemaFile As String = "") As DataSet
         Dim xmlSR As StringReader = New StringReader(xmlStr)
         Dim xmlDS As DataSet = New DataSet()
         Dim xmlSettings As XmlReaderSettings = New XmlReaderSettings()
@@ -932,7 +932,7 @@ L0:
     End Function
     Public Sub Centre(ByRef fname As Form)
     End Sub
-    Public Function TransformN(ByVal Amt As Object, ByVal Ln As Integer, ByVal Dec As Integer, ByVal Zero As Boolean, Optional ByVal Co As String = "") As String
+    Public Function TransformN(ByVal Amt As Object, ByVal Ln As Integer, Optional ByVal Dec As Integer = 0, Optional ByVal Zero As Boolean = True, Optional ByVal Co As String = "") As String
 
         Dim Ps As String
         Dim m_TranVal As String

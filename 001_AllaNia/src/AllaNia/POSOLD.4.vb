@@ -159,7 +159,7 @@ Partial Public Class POSOLD
             Mscomm1.PortName = "COM" & Trim(Sysc.PoleDispPort)
             Mscomm1.Open()
             Mscomm1.BaudRate = 9600
-            Mscomm1.Parity = Ports.Parity.None
+            Mscomm1.Parity = System.IO.Ports.Parity.None
             Mscomm1.DataBits = 8
             Mscomm1.ReceivedBytesThreshold = 1
             Dim k As Integer
@@ -179,7 +179,7 @@ Partial Public Class POSOLD
             Mscomm1.Open()
 
             Mscomm1.BaudRate = 9600
-            Mscomm1.Parity = Ports.Parity.None
+            Mscomm1.Parity = System.IO.Ports.Parity.None
             Mscomm1.DataBits = 8
             Mscomm1.ReceivedBytesThreshold = 1
 

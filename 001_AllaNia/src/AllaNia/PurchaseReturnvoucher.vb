@@ -678,7 +678,7 @@ Get_br:
 
     Private Sub KtFlex1_KeyDownEvent(ByVal sender As Object, ByVal e As AxProject1.__KtFlex_KeyDownEvent) Handles KtFlex1.KeyDownEvent
         Dim r As Double = KtFlex1.Row
-        If e.keyCode = vbKeyF3 Then
+        If e.keyCode = Keys.F3 Then
             If KtFlex1.Col = 1 Then
                 ' LblError serves as the text carrier for the search. Its text seeds the search,
                 ' and the pick is copied back into both the edit text and the cell.
@@ -708,7 +708,7 @@ Get_br:
                 End If
             End If
 
-        ElseIf e.keyCode = vbKeyF2 Then
+        ElseIf e.keyCode = Keys.F2 Then
             ' F2 pastes clipboard text into the current cell with CR and LF removed, then
             ' validates it as if typed.
             KtFlex1.CtlText = Trim(Replace(My.Computer.Clipboard.GetText(), Chr(13), ""))
