@@ -26,30 +26,6 @@ Namespace allaNia.DBService
         Private UpdateBillAppOperationCompleted As System.Threading.SendOrPostCallback
 
         ''' <summary>
-        ''' Completed events are raised only for async calls. Synchronous calls return their result
-        ''' or throw instead.
-        ''' </summary>
-        Public Event fsUpdateBillCompleted As fsUpdateBillCompletedEventHandler
-
-        Public Event fsUpdateTFRBillCompleted As fsUpdateTFRBillCompletedEventHandler
-
-        Public Event fsUpdateQUOTECompleted As fsUpdateQUOTECompletedEventHandler
-
-        Public Event fsUpdateRFPCompleted As fsUpdateRFPCompletedEventHandler
-
-        Public Event fvGetrecallBillFORSRTCompleted As fvGetrecallBillFORSRTCompletedEventHandler
-
-        Public Event fsUpdateOfferBillCompleted As fsUpdateOfferBillCompletedEventHandler
-
-        Public Event fsUpdateJOBBillCompleted As fsUpdateJOBBillCompletedEventHandler
-
-        Public Event fsUpdateJOBISSUECompleted As fsUpdateJOBISSUECompletedEventHandler
-
-        Public Event fsUpdateEDITBillCompleted As fsUpdateEDITBillCompletedEventHandler
-
-        Public Event UpdateBillAppCompleted As UpdateBillAppCompletedEventHandler
-
-        ''' <summary>
         ''' The completion handler follows the same pattern as the ones below. It builds the event
         ''' arguments only when a handler is attached.
         ''' </summary>

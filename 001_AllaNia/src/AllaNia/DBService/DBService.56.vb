@@ -44,42 +44,6 @@ Namespace allaNia.DBService
         Private GET_BANKAUTOCOMPLETEOperationCompleted As System.Threading.SendOrPostCallback
         
         '''<remarks/>
-        Public Event fvGetTFRBillHeadCompleted As fvGetTFRBillHeadCompletedEventHandler
-        
-        '''<remarks/>
-        Public Event fvGetCurrencyCompleted As fvGetCurrencyCompletedEventHandler
-        
-        '''<remarks/>
-        Public Event fvGetOrdTempCompleted As fvGetOrdTempCompletedEventHandler
-        
-        '''<remarks/>
-        Public Event fvGetSretHeadCompleted As fvGetSretHeadCompletedEventHandler
-        
-        '''<remarks/>
-        Public Event fvGetCUSORDERHeadCompleted As fvGetCUSORDERHeadCompletedEventHandler
-        
-        '''<remarks/>
-        Public Event fvGetCUSORDERHeadforbillingCompleted As fvGetCUSORDERHeadforbillingCompletedEventHandler
-        
-        '''<remarks/>
-        Public Event fvGetStockforbillingCompleted As fvGetStockforbillingCompletedEventHandler
-        
-        '''<remarks/>
-        Public Event fvGetStockforbillingbranchCompleted As fvGetStockforbillingbranchCompletedEventHandler
-        
-        '''<remarks/>
-        Public Event fvGetStockforProductionCompleted As fvGetStockforProductionCompletedEventHandler
-        
-        '''<remarks/>
-        Public Event fvGetStockforOutwardCompleted As fvGetStockforOutwardCompletedEventHandler
-        
-        '''<remarks/>
-        Public Event GET_CUSMASAUTOCOMPLETECompleted As GET_CUSMASAUTOCOMPLETECompletedEventHandler
-        
-        '''<remarks/>
-        Public Event GET_BANKAUTOCOMPLETECompleted As GET_BANKAUTOCOMPLETECompletedEventHandler
-        
-        '''<remarks/>
         Public Overloads Sub fvGetTFRBillHeadAsync(ByVal sCons As String, ByVal sBillno As String, ByVal sType As String, ByVal sBrcod As String, ByVal wusr As String, ByVal wpwd As String, ByVal userState As Object)
             ' Only the first call creates the delegate. One event then serves every call of this
             ' operation, so a handler sees the completion of each outstanding call and must use
