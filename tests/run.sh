@@ -1,0 +1,34 @@
+#!/usr/bin/env bash
+# The README's test command: builds every project of the solution, starts the database and the
+# web-service stand-in (stubs/DBService/start.sh), then runs every test: the Visual Basic tests under
+# Mono with xunit's console runner (forms under Xvfb), the C# tests with dotnet test.
+set -uo pipefail
+cd "$(dirname "$0")/.."
+dotnet build AllaNia.sln -v q -clp:NoSummary -nologo || exit 1
+bash stubs/DBService/start.sh || exit 1
+pkgs=$(dotnet nuget locals global-packages -l | sed 's/^global-packages: //')
+export MONO_IOMAP=all
+out=$(mktemp -d)
+rc=0
+xvfb-run -a -s "-screen 0 1280x1024x24" mono "$pkgs/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe" \
+  tests/AllaNia.Tests/bin/Debug/net48/AllaNia.Tests.dll -noappdomain -xml "$out/vb.xml" || rc=1
+for p in tests/*/*.csproj; do
+  [ -e "$p" ] || continue
+  n=$(basename "$p" .csproj)
+  dotnet test "$p" --no-build --logger "trx;LogFileName=$out/$n.trx" || rc=1
+done
+python3 - "$out" <<'PY'
+import sys, glob, re
+passed = failed = skipped = 0
+for f in glob.glob(sys.argv[1] + '/*.xml'):
+    for m in re.finditer(r'<assembly [^>]*', open(f).read()):
+        a = dict(re.findall(r'(\w+)="([^"]*)"', m.group(0)))
+        passed += int(a.get('passed', 0)); failed += int(a.get('failed', 0)) + int(a.get('errors', 0)); skipped += int(a.get('skipped', 0))
+for f in glob.glob(sys.argv[1] + '/**/*.trx', recursive=True):
+    m = re.search(r'<Counters [^>]*', open(f).read())
+    if m:
+        a = dict(re.findall(r'(\w+)="([^"]*)"', m.group(0)))
+        passed += int(a.get('passed', 0)); failed += int(a.get('failed', 0)) + int(a.get('error', 0)); skipped += int(a.get('notExecuted', 0))
+print(f"{passed} passed, {failed} failed, {skipped} skipped")
+PY
+exit $rc
