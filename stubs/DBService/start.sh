@@ -39,6 +39,7 @@ if ! pgrun "$PGBIN/pg_ctl" -D "$ALLANIA_PGDATA" status >/dev/null 2>&1; then
         -o "-p $ALLANIA_PGPORT -c listen_addresses=127.0.0.1 -k $ALLANIA_PGDATA" start >/dev/null
 fi
 
+export PGOPTIONS="-c client_min_messages=warning"
 PSQL=("$PGBIN/psql" -X -q -v ON_ERROR_STOP=1 -h 127.0.0.1 -p "$ALLANIA_PGPORT")
 if [ "$("${PSQL[@]}" -U postgres -d postgres -tAc "select 1 from pg_roles where rolname='allania'")" != 1 ]; then
     "${PSQL[@]}" -U postgres -d postgres -c "create role allania login password 'allania'"
