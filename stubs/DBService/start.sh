@@ -5,7 +5,7 @@
 # on http://127.0.0.1:8085/DBService.asmx and waits until it answers.
 set -e
 HERE="$(cd "$(dirname "$0")" && pwd)"
-PGBIN="${PGBIN:-/usr/lib/postgresql/15/bin}"
+PGBIN="${PGBIN:-$(ls -d /usr/lib/postgresql/*/bin 2>/dev/null | sort -V | tail -1)}"
 export ALLANIA_PGDATA="${ALLANIA_PGDATA:-/tmp/allania-pgdata}"
 export ALLANIA_PGPORT="${ALLANIA_PGPORT:-5433}"
 export ALLANIA_PGHOST=127.0.0.1
@@ -16,9 +16,10 @@ LOGFILE="$ALLANIA_PGDATA.dbservice.log"
 
 if [ ! -x "$PGBIN/pg_ctl" ]; then
     if [ "$(id -u)" = 0 ]; then
-        apt-get update -q && DEBIAN_FRONTEND=noninteractive apt-get install -y -q postgresql-15 >/dev/null
+        apt-get update -q && DEBIAN_FRONTEND=noninteractive apt-get install -y -q postgresql >/dev/null
+        PGBIN="$(ls -d /usr/lib/postgresql/*/bin | sort -V | tail -1)"
     else
-        echo "PostgreSQL 15 is not installed (apt-get install postgresql-15)" >&2; exit 1
+        echo "PostgreSQL is not installed (apt-get install postgresql)" >&2; exit 1
     fi
 fi
 

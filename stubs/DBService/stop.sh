@@ -2,7 +2,7 @@
 # Stand-in for the DBService web service: stops the service that start.sh started and its
 # PostgreSQL store.
 HERE="$(cd "$(dirname "$0")" && pwd)"
-PGBIN="${PGBIN:-/usr/lib/postgresql/15/bin}"
+PGBIN="${PGBIN:-$(ls -d /usr/lib/postgresql/*/bin 2>/dev/null | sort -V | tail -1)}"
 ALLANIA_PGDATA="${ALLANIA_PGDATA:-/tmp/allania-pgdata}"
 PIDFILE="$ALLANIA_PGDATA.dbservice.pid"
 if [ -f "$PIDFILE" ]; then
