@@ -45,6 +45,16 @@ PSQL=("$PGBIN/psql" -X -q -v ON_ERROR_STOP=1 -h 127.0.0.1 -p "$ALLANIA_PGPORT")
 if [ "$("${PSQL[@]}" -U postgres -d postgres -tAc "select 1 from pg_roles where rolname='allania'")" != 1 ]; then
     "${PSQL[@]}" -U postgres -d postgres -c "create role allania login password 'allania'"
 fi
+# When the schema or seed files have changed since the catalogs were made, they are made again
+# (and a running service is stopped, so that it starts on them afresh).
+SUM="$(cat "$HERE"/sql/*.sql | sha1sum | cut -d' ' -f1)"
+if [ -f "$ALLANIA_PGDATA.schema" ] && [ "$(cat "$ALLANIA_PGDATA.schema")" != "$SUM" ]; then
+    [ -f "$PIDFILE" ] && kill "$(cat "$PIDFILE")" 2>/dev/null && sleep 1
+    rm -f "$PIDFILE"
+    for db in allaniamas allaniaac allaniainv; do
+        "${PSQL[@]}" -U postgres -d postgres -c "drop database if exists $db with (force)"
+    done
+fi
 # catalog, schema file, seed file
 for entry in "allaniamas master.sql master-seed.sql" "allaniaac accounts.sql accounts-seed.sql" "allaniainv inventory.sql -"; do
     set -- $entry
@@ -55,6 +65,7 @@ for entry in "allaniamas master.sql master-seed.sql" "allaniaac accounts.sql acc
         [ "$3" != - ] && "${PSQL[@]}" -U allania -d "$1" -f "$HERE/sql/$3"
     fi
 done
+echo "$SUM" >"$ALLANIA_PGDATA.schema"
 
 # The service: build, then start in the background unless it already answers.
 if ! curl -s -o /dev/null "${URL}DBService.asmx"; then
