@@ -337,7 +337,10 @@ Namespace DevExpress.XtraPrinting
 
         ''' <summary>A window with the rows as the printout lays them out, and a button that prints them.</summary>
         Friend Sub ShowPreview(view As ColumnView, ps As PrintingSystemBase)
-            Dim lines = If(view Is Nothing, New List(Of String), PlainLines(TitleLines(view), view.TextRows(), view.FooterLines()))
+            ShowLines(If(view Is Nothing, New List(Of String), PlainLines(TitleLines(view), view.TextRows(), view.FooterLines())), ps)
+        End Sub
+
+        Friend Sub ShowLines(lines As List(Of String), ps As PrintingSystemBase)
             Dim frm As New Form With {.Text = "Print Preview", .Width = 900, .Height = 650, .StartPosition = FormStartPosition.CenterScreen, .KeyPreview = True}
             Dim box As New TextBox With {.Multiline = True, .ReadOnly = True, .ScrollBars = ScrollBars.Both, .WordWrap = False, .Dock = DockStyle.Fill,
                 .Font = New Font(FontFamily.GenericMonospace, 9), .Text = String.Join(vbCrLf, lines), .Name = "PreviewText"}
