@@ -215,7 +215,7 @@ Partial Public Class BillEdit
             ' blocking the close.
             AutoValidate = Windows.Forms.AutoValidate.Disable
             Me.Dispose()
-            MainFormOLD.LBLSTATUS2.Text = ""
+            Mainform.ToolStripStatusLabel1.Text = ""
         Else
             ' Choosing No keeps the form open and hides the cash panel.
             AltCash.Visible = False
@@ -296,7 +296,7 @@ Partial Public Class BillEdit
         DbService1.Url = m_URL
         syscFn.GET_SETTINGS(Sysc, DbService1)
 
-        MainFormOLD.LBLSTATUS2.Text = "F5-Customer Last Rate"
+        Mainform.ToolStripStatusLabel1.Text = "F5-Customer Last Rate"
         NoPort = False
         NoPoleDisp = False
         NoPort = True

@@ -374,7 +374,7 @@ Namespace allaNia
                 ' user has confirmed.
                 Me.AutoValidate = Windows.Forms.AutoValidate.Disable
                 Me.Dispose()
-                My.Forms.MainFormOLD.LBLSTATUS2.Text = ""
+                My.Forms.Mainform.ToolStripStatusLabel1.Text = ""
 
             Else
                 AltCash.Visible = False

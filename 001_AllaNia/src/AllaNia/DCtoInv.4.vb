@@ -6,7 +6,7 @@ Partial Public Class DCtoInv
         Me.DbService1.Url = m_URL
         ' Settings must be loaded before Sysc is read further down, for Tax and Adhoc.
         syscFn.GET_SETTINGS(Sysc, Me.DbService1)
-        MainFormOLD.LBLSTATUS2.Text = "F5-Customer Last Rate"
+        Mainform.ToolStripStatusLabel1.Text = "F5-Customer Last Rate"
         NoPort = False
         NoPoleDisp = False
         NoPort = True

@@ -266,7 +266,7 @@ Partial Public Class JOBBILL
             Me.AutoValidate = Windows.Forms.AutoValidate.Disable
             ' The form is disposed without cancelling, so closing goes ahead.
             Me.Dispose()
-            MainFormOLD.LBLSTATUS2.Text = ""
+            Mainform.ToolStripStatusLabel1.Text = ""
         Else
             AltCash.Visible = False
             ' Answering No hides the cash panel and keeps the form open.
@@ -350,7 +350,7 @@ Partial Public Class JOBBILL
     Private Sub SpRct_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
         DbService1.Url = m_URL
         syscFn.GET_SETTINGS(Sysc, DbService1)
-        MainFormOLD.LBLSTATUS2.Text = "F5-Customer Last Rate"
+        Mainform.ToolStripStatusLabel1.Text = "F5-Customer Last Rate"
 
         NoPort = False
         NoPoleDisp = False

@@ -165,7 +165,7 @@ Partial Public Class JOBISSUE
             m_globalPmcod = ""
             Me.AutoValidate = Windows.Forms.AutoValidate.Disable
             Me.Dispose()
-            MainFormOLD.LBLSTATUS2.Text = ""
+            Mainform.ToolStripStatusLabel1.Text = ""
         Else
             ' When the exit is declined, closing is cancelled and the payment panel is hidden.
             AltCash.Visible = False
@@ -235,7 +235,7 @@ Partial Public Class JOBISSUE
         ' Settings are loaded before ClearAll and the tax and discount checks below, which read
         ' Sysc.
         syscFn.GET_SETTINGS(Sysc, DbService1)
-        MainFormOLD.LBLSTATUS2.Text = "F5-Customer Last Rate"
+        Mainform.ToolStripStatusLabel1.Text = "F5-Customer Last Rate"
         NoPort = False : NoPoleDisp = False
         NoPort = True
 

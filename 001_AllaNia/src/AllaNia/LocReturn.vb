@@ -77,7 +77,7 @@ Public Class LocReturn
         If MsgBox("Do You Want to Exit", vbQuestion + vbYesNo + vbDefaultButton2) = MsgBoxResult.Yes Then
             AutoValidate = Windows.Forms.AutoValidate.Disable
             Dispose()
-            MainFormOLD.LBLSTATUS2.Text = ""
+            Mainform.ToolStripStatusLabel1.Text = ""
         Else e.Cancel = True
         End If
     End Sub
@@ -105,7 +105,7 @@ Public Class LocReturn
     Private Sub SpRct_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         DbService1.Url = m_URL
         syscFn.GET_SETTINGS(Sysc, DbService1)
-        MainFormOLD.LBLSTATUS2.Text = ""
+        Mainform.ToolStripStatusLabel1.Text = ""
         ClearAll()
         ClearFlex()
         txtBranch.Text = m_DefaultBranch

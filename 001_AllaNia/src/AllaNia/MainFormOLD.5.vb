@@ -15,26 +15,6 @@ Partial Public Class MainFormOLD
         New_Agewise_outstanding.MdiParent = Me
         New_Agewise_outstanding.Show()
     End Sub
-    Private Sub Bill_Wise_Purchase_Click(sender As Object, e As EventArgs) Handles Bill_Wise_Purchase.Click
-        Dim New_Billwise_purchase As New PurchaseRegBillwise()
-        New_Billwise_purchase.MdiParent = Me
-        New_Billwise_purchase.Show()
-    End Sub
-    Private Sub Quotation_Register_Click(sender As Object, e As EventArgs) Handles Quotation_Register.Click
-        Dim Newquotationreg As New QTNRegNew
-        Newquotationreg.MdiParent = Me
-        Newquotationreg.Show()
-    End Sub
-    Private Sub Adhoc_Pending_Register_Click(sender As Object, e As EventArgs) Handles Adhoc_Pending_Register.Click
-        Dim Nwadhoc As New AdhocRegNew
-        Nwadhoc.MdiParent = Me
-        Nwadhoc.Show()
-    End Sub
-    Private Sub Pack_Change_Click(sender As Object, e As EventArgs) Handles Pack_Change.Click
-        Dim Newpackchangefrm As New PackChange
-        Newpackchangefrm.MdiParent = Me
-        Newpackchangefrm.Show()
-    End Sub
     Private Sub Bill_Wise_GP_Click(sender As Object, e As EventArgs) Handles Bill_Wise_GP.Click
         Dim Newbillwisegpfrm As New GpBil
         Newbillwisegpfrm.MdiParent = Me
@@ -54,11 +34,6 @@ Partial Public Class MainFormOLD
         New_Purchase_Return_Register.MdiParent = Me
         New_Purchase_Return_Register.Show()
     End Sub
-    Private Sub Transfer_Register_Click(sender As Object, e As EventArgs) Handles Transfer_Register.Click
-        Dim Newtranregfrm As New TfrRegisterNew
-        Newtranregfrm.MdiParent = Me
-        Newtranregfrm.Show()
-    End Sub
     Private Sub Non_Moving_Items_Click(sender As Object, e As EventArgs) Handles Non_Moving_Items.Click
         Dim New_Non_Moving_Items_frm As Nonmov = New Nonmov()
         New_Non_Moving_Items_frm.MdiParent = Me
@@ -73,16 +48,6 @@ Partial Public Class MainFormOLD
     End Sub
     Private Sub Trial_Balance_Click(sender As Object, e As EventArgs) Handles Trial_Balance.Click
     End Sub
-    Private Sub Location_Master_Click(sender As Object, e As EventArgs) Handles Location_Master.Click
-        Dim newloc As New Location
-        newloc.MdiParent = Me
-        newloc.Show()
-    End Sub
-    Private Sub Location_Issue_Click(sender As Object, e As EventArgs) Handles Location_Issue.Click
-        Dim newiss As New Locissue
-        newiss.MdiParent = Me
-        newiss.Show()
-    End Sub
     Private Sub Location_Return_Click(sender As Object, e As EventArgs) Handles Location_Return.Click
         Dim newret As New LocReturn
         newret.MdiParent = Me
@@ -92,11 +57,6 @@ Partial Public Class MainFormOLD
         Dim newbarcodefrm As New BarcodeForm
         newbarcodefrm.MdiParent = Me
         newbarcodefrm.Show()
-    End Sub
-    Private Sub Barcode_Print_Click(sender As Object, e As EventArgs) Handles Barcode_Print.Click
-        Dim new_barcode_print As New Barcode
-        new_barcode_print.MdiParent = Me
-        new_barcode_print.Show()
     End Sub
     Private Sub AcPurchase_Return_Register_Click(sender As Object, e As EventArgs) Handles AcPurchase_Return_Register.Click
     End Sub
@@ -111,18 +71,6 @@ Partial Public Class MainFormOLD
         Rentretfrm.Show()
     End Sub
     Private Sub Narration_Ledger_Click(sender As Object, e As EventArgs) Handles Narration_Ledger.Click
-    End Sub
-    Private Sub Month_Wise_Sales_Click(sender As Object, e As EventArgs) Handles Month_Wise_Sales.Click
-        Dim New_Month_Wise_Sales As New MthSalesNew
-        New_Month_Wise_Sales.MdiParent = Me
-        New_Month_Wise_Sales.Show()
-    End Sub
-    Private Sub Ledger_Outstanding_Click(sender As Object, e As EventArgs) Handles Ledger_Outstanding.Click
-        ' Ledger outstanding and age-wise outstanding open separate forms, SDOUTNew and AgeOutNew,
-        ' and share no state through this window.
-        Dim new_ledg_outst As New SDOUTNew()
-        new_ledg_outst.MdiParent = Me
-        new_ledg_outst.Show()
     End Sub
     '' #####JOB CONVERSION & IMPORT        #######
     Private Sub JobInwardToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles JobInwardToolStripMenuItem.Click
@@ -141,17 +89,7 @@ Partial Public Class MainFormOLD
         job.MdiParent = Me
         job.Show()
     End Sub
-    Private Sub JobToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles JobToolStripMenuItem.Click
-        Dim job As New JobStockStatement
-        job.MdiParent = Me
-        job.Show()
-    End Sub
     Private Sub Balance_Sheet_Click(sender As Object, e As EventArgs) Handles Balance_Sheet.Click
-    End Sub
-    Private Sub Rate_Contract_Click(sender As Object, e As EventArgs) Handles Rate_Contract.Click
-        Dim new_contfrm As New RTCont()
-        new_contfrm.MdiParent = Me
-        new_contfrm.Show()
     End Sub
     ''' <summary>
     ''' This is the only entry with a user check. The user check runs before the form is built, so
@@ -169,25 +107,10 @@ Partial Public Class MainFormOLD
         new_ledg_clos.MdiParent = Me
         new_ledg_clos.Show()
     End Sub
-    Private Sub PDC_Setting_Click(sender As Object, e As EventArgs) Handles PDC_Setting.Click
-        Dim new_pdc_sett As New PDCSetting()
-        new_pdc_sett.MdiParent = Me
-        new_pdc_sett.Show()
-    End Sub
-    Private Sub PDC_In_Click(sender As Object, e As EventArgs) Handles PDC_In.Click
-        Dim new_pdc_in_frm As New PDCIn()
-        new_pdc_in_frm.MdiParent = Me
-        new_pdc_in_frm.Show()
-    End Sub
     Private Sub PDC_Out_Click(sender As Object, e As EventArgs) Handles PDC_Out.Click
         Dim new_pdc_out_frm As New PDCOUT()
         new_pdc_out_frm.MdiParent = Me
         new_pdc_out_frm.Show()
-    End Sub
-    Private Sub PDC_IN_Register_Click(sender As Object, e As EventArgs) Handles PDC_IN_Register.Click
-        Dim new_pdc_in_reg_frm As New PDCInreg()
-        new_pdc_in_reg_frm.MdiParent = Me
-        new_pdc_in_reg_frm.Show()
     End Sub
     ''' <summary>
     ''' The Handles clause, not the method name, decides which menu item this runs for. Renaming the
@@ -197,14 +120,6 @@ Partial Public Class MainFormOLD
         Dim new_pdc_out_reg_frm As New PDCOutreg()
         new_pdc_out_reg_frm.MdiParent = Me
         new_pdc_out_reg_frm.Show()
-    End Sub
-    ''' <summary>
-    ''' This method is wired to PDC_Realisation even though its name suggests a different menu item.
-    ''' </summary>
-    Private Sub PDCRealisationToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PDC_Realisation.Click
-        Dim new_pdc_real_frm As New PDCReal()
-        new_pdc_real_frm.MdiParent = Me
-        new_pdc_real_frm.Show()
     End Sub
     Private Sub Branchwise_Journal_Voucher_MCR_Click(sender As Object, e As EventArgs) Handles Branchwise_Journal_Voucher_MCR.Click
     End Sub
@@ -224,11 +139,6 @@ Partial Public Class MainFormOLD
     End Sub
     Private Sub User_Admin_Click(sender As Object, e As EventArgs) Handles User_Admin.Click
     End Sub
-    Private Sub Customer_Wise_GP_Click(sender As Object, e As EventArgs) Handles Customer_Wise_GP.Click
-        Dim new_gp_cus_frm As New GPCUS()
-        new_gp_cus_frm.MdiParent = Me
-        new_gp_cus_frm.Show()
-    End Sub
     Private Sub Product_Groups_Click(sender As Object, e As EventArgs) Handles Product_Groups.Click
     End Sub
     ''' <summary>
@@ -237,24 +147,9 @@ Partial Public Class MainFormOLD
     ''' </summary>
     Private Sub Item_List_Click(sender As Object, e As EventArgs) Handles Master_List.Click
     End Sub
-    Private Sub DashBoardToolStripMenuItem_Click(sender As Object, e As EventArgs)
-        Dim new_dash_frm As New DashBoardFrm()
-        new_dash_frm.MdiParent = Me
-        new_dash_frm.Show()
-    End Sub
     Private Sub AcSales_Register_Click(sender As Object, e As EventArgs) Handles AcSales_Register.Click
     End Sub
-    Private Sub SupplierMasterToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SupplierMasterToolStripMenuItem.Click
-        Dim new_sup_mas_frm As New Supmas()
-        new_sup_mas_frm.MdiParent = Me
-        new_sup_mas_frm.Show()
-    End Sub
 
-    Private Sub CustomerMasterToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CustomerMasterToolStripMenuItem.Click
-        Dim new_cus_mas_frm As New Cusmas()
-        new_cus_mas_frm.MdiParent = Me
-        new_cus_mas_frm.Show()
-    End Sub
     Private Sub AcSales_Return_Register_Click(sender As Object, e As EventArgs) Handles AcSales_Return_Register.Click
     End Sub
     Private Sub RateAndRackUpdateToolStripMenuItem_Click(sender As Object, e As EventArgs)
@@ -279,61 +174,14 @@ Partial Public Class MainFormOLD
         n.CmbBtyp.SelectedIndex = 0
         n.Show()
     End Sub
-    ''' <summary>
-    ''' The Passbook field and the Passbook form share a name. The field is the menu item that
-    ''' raises this event, and the instance built inside is a separate window.
-    ''' </summary>
-    Private Sub Passbook_Click(sender As Object, e As EventArgs) Handles Passbook.Click
-        Dim n As New Passbook()
-        n.MdiParent = Me
-        n.Show()
-    End Sub
     Private Sub MenuStrip_ItemClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs) Handles MenuStrip.ItemClicked
-    End Sub
-    ''' <summary>
-    ''' This opens DashBoardFrm, the same form DashBoardToolStripMenuItem_Click builds. The two
-    ''' differ only in which menu item triggers them.
-    ''' </summary>
-    Private Sub IncomeExpenditureProfitToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles IncomeExpenditureProfitToolStripMenuItem.Click
-        Dim n As New DashBoardFrm()
-        n.MdiParent = Me
-        n.Show()
-    End Sub
-    ''' <summary>
-    ''' Branch-wise stock and the stock ledger open independently. No data is passed from the menu,
-    ''' so each form must gather its own filters.
-    ''' </summary>
-    Private Sub Brstock_Click(sender As Object, e As EventArgs) Handles Brstock.Click
-        Dim n As New BranchwiseStock()
-        n.MdiParent = Me
-        n.Show()
-    End Sub
-    Private Sub StkLed_Click(sender As Object, e As EventArgs) Handles StkLed.Click
-        Dim n As New StockLedger()
-        n.MdiParent = Me
-        n.Show()
-    End Sub
-    Private Sub ComboList_Click(sender As Object, e As EventArgs) Handles ComboList.Click
-        Dim n As New Combolist()
-        n.MdiParent = Me
-        n.Show()
     End Sub
     Private Sub DcReturn_Click(sender As Object, e As EventArgs) Handles DcReturn.Click
         Dim n As New DCReturn()
         n.MdiParent = Me
         n.Show()
     End Sub
-    Private Sub Comboledger_Click(sender As Object, e As EventArgs) Handles Comboledger.Click
-        Dim n As New ComboLedger()
-        n.MdiParent = Me
-        n.Show()
-    End Sub
     Private Sub Productwise_GP_Click(sender As Object, e As EventArgs) Handles Productwise_GP.Click
-    End Sub
-    Private Sub QuotStatus_Click(sender As Object, e As EventArgs) Handles QuotStatus.Click
-        Dim n As New QuoteStatus()
-        n.MdiParent = Me
-        n.Show()
     End Sub
     ''' <summary>
     ''' As with Passbook, the BillEdit field is the menu item, and the BillEdit instance built here
@@ -344,11 +192,6 @@ Partial Public Class MainFormOLD
         n.MdiParent = Me
         n.Show()
     End Sub
-    Private Sub SubList_Click(sender As Object, e As EventArgs) Handles SubList.Click
-        Dim n As New Sublist()
-        n.MdiParent = Me
-        n.Show()
-    End Sub
     Private Sub Purchase_Register_Click_1(sender As Object, e As EventArgs) Handles Purchase_Register.Click
     End Sub
     Private Sub PendingDc_Click(sender As Object, e As EventArgs) Handles PendingDc.Click
@@ -356,61 +199,8 @@ Partial Public Class MainFormOLD
         n.MdiParent = Me
         n.Show()
     End Sub
-    Private Sub dcreg_Click(sender As Object, e As EventArgs) Handles dcreg.Click
-        Dim n As New DcRegister()
-        n.MdiParent = Me
-        n.Show()
-    End Sub
-    Private Sub Productwise_Customerwise_Monthwise_Sales_Click(sender As Object, e As EventArgs) Handles Productwise_Customerwise_Monthwise_Sales.Click
-        Dim n As New ProCusMthSales()
-        n.MdiParent = Me
-        n.Show()
-    End Sub
-    Private Sub Quotation_Register_Detailed_Click(sender As Object, e As EventArgs) Handles Quotation_Register_Detailed.Click
-        Dim n As New QuotDetReg()
-        n.MdiParent = Me
-        n.Show()
-    End Sub
-    Private Sub DC_Register_Detailed_Click(sender As Object, e As EventArgs) Handles DC_Register_Detailed.Click
-        Dim n As New DCRegDet()
-        n.MdiParent = Me
-        n.Show()
-    End Sub
-    Private Sub Transfer_Register_Detailed_Click(sender As Object, e As EventArgs) Handles Transfer_Register_Detailed.Click
-        Dim n As New TfrRegDet()
-        n.MdiParent = Me
-        n.Show()
-    End Sub
-    ''' <summary>
-    ''' The PDT conversion entry opens StockEntry. The form name does not follow the menu name, so
-    ''' search by the Handles clause when tracing it.
-    ''' </summary>
-    Private Sub PDT_Conversion_Click(sender As Object, e As EventArgs) Handles PDT_Conversion.Click
-        Dim n As New StockEntry()
-        n.MdiParent = Me
-        n.Show()
-    End Sub
     Private Sub Stock_Difference_List_Click(sender As Object, e As EventArgs) Handles Stock_Difference_List.Click
         Dim n As New Difflist()
-        n.MdiParent = Me
-        n.Show()
-    End Sub
-    Private Sub Minus_Adjustment_Click(sender As Object, e As EventArgs) Handles Minus_Adjustment.Click
-        Dim n As New Minus()
-        n.MdiParent = Me
-        n.Show()
-    End Sub
-    Private Sub Updated_PDT_Stock_Report_Click(sender As Object, e As EventArgs) Handles Updated_PDT_Stock_Report.Click
-        Dim n As New UPDStocklist()
-        n.MdiParent = Me
-        n.Show()
-    End Sub
-    ''' <summary>
-    ''' This is the handler for Item_List. The Click1 suffix only keeps its name distinct from the
-    ''' Master_List handler above.
-    ''' </summary>
-    Private Sub Item_List_Click1(sender As Object, e As EventArgs) Handles Item_List.Click
-        Dim n As New ProductlistNew()
         n.MdiParent = Me
         n.Show()
     End Sub
@@ -421,11 +211,6 @@ Partial Public Class MainFormOLD
     End Sub
     Private Sub Supplier_List_Click(sender As Object, e As EventArgs) Handles Supplier_List.Click
         Dim n As New Suplist()
-        n.MdiParent = Me
-        n.Show()
-    End Sub
-    Private Sub Company_List_Click(sender As Object, e As EventArgs) Handles Company_List.Click
-        Dim n As New ComGrpSgrplist()
         n.MdiParent = Me
         n.Show()
     End Sub

@@ -61,19 +61,7 @@ Partial Public Class Mainform
 
     End Sub
 
-    Private Sub ToolBarToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Dim Lobj As New SalesRegisterNew
-        Lobj.MdiParent = Me
-        Lobj.Show()
-        Lobj.Focus()
-    End Sub
 
-    Private Sub StatusBarToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Dim Lobj As New Salesmanwise
-        Lobj.MdiParent = Me
-        Lobj.Show()
-
-    End Sub
 
     Private Sub CascadeToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CascadeToolStripMenuItem.Click
         LayoutMdi(MdiLayout.Cascade)
@@ -249,11 +237,6 @@ Partial Public Class Mainform
 
     End Sub
 
-    Private Sub SaveToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Profit_Centre.Click
-        Dim Lobj As New ProfitCentre
-        Lobj.MdiParent = Me
-        Lobj.Show()
-    End Sub
 
     Private Sub PrintToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Settings.Click
 
@@ -262,14 +245,6 @@ Partial Public Class Mainform
         Lobj.Show()
     End Sub
 
-    Private Sub PrintSetupToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Currency_Master.Click
-
-
-        Dim Lobj As New CurrencyMas
-        Lobj.MdiParent = Me
-        Lobj.Show()
-
-    End Sub
     Private Sub BranchMasterFileToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim Lobj As New BranchMasterOLD
         Lobj.MdiParent = Me
@@ -317,12 +292,6 @@ Partial Public Class Mainform
     End Sub
 
 
-    Private Sub PrintPreviewToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Narration_Master.Click
-
-        Dim Lobj As New NarrationMaster
-        Lobj.MdiParent = Me
-        Lobj.Show()
-    End Sub
 
     Private Sub Stock_Adjustment_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Sales_Return.Click
         If isOpened(SalesReturnvoucher) Then
@@ -347,13 +316,6 @@ Partial Public Class Mainform
 
     End Sub
 
-    Private Sub PurchaseRegisterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-
-        Dim Lobj As New PurchaseRegNew
-        Lobj.MdiParent = Me
-        Lobj.Show()
-
-    End Sub
 
 End Class
 

@@ -9,26 +9,7 @@ Namespace allaNia
 Partial Public Class Mainform
     Inherits System.Windows.Forms.Form
 
-    ''' <summary>
-    ''' Runs for Aclist clicks. After New, Aclist names the form type and not the menu field of the
-    ''' same name, so renaming either one needs care.
-    ''' </summary>
-    Private Sub SalesReports_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Aclist.Click
-        Dim frm As New Aclist
-        ' Setting MdiParent before Show places the child inside this window. That requires
-        ' Mainform to be an MDI container, otherwise the assignment throws ArgumentException.
-        frm.MdiParent = Me
-        frm.Show()
-    End Sub
 
-    Private Sub BillwiseGPToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        ' gpbill differs from GpBil, which the BillWiseGP menu opens, by more than case, so they
-        ' are two different types.
-        Dim form As gpbill
-        form = New gpbill
-        form.MdiParent = Me
-        form.Show()
-    End Sub
 
 
     Private Sub DatewiseGPToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -39,17 +20,6 @@ Partial Public Class Mainform
         form.Show()
     End Sub
 
-    Private Sub ExpiryUpdationToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Closing_Stoc_Entry.Click
-        ' Runs for Closing_Stoc_Entry clicks through its Handles clause. When isOpened reports the
-        ' form as open, the empty branch leaves that window as it is and creates no second one.
-        If isOpened(ClosingVoucher) Then
-
-        Else
-            Dim form As New ClosingVoucher
-            form.MdiParent = Me
-            form.Show()
-        End If
-    End Sub
 
     Private Sub Mainform_MdiChildActivate(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.MdiChildActivate
     End Sub
@@ -93,13 +63,6 @@ Partial Public Class Mainform
         ToolStripStatusLabel1.Text = ""
     End Sub
 
-    Private Sub ChangePasswordToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChangePasswordToolStripMenuItem.Click
-        ' The local variable shares the form's type name and refers to the new instance only
-        ' within this method.
-        Dim ChangePswd As New ChangePswd
-        ChangePswd.MdiParent = Me
-        ChangePswd.Show()
-    End Sub
 
     Private Sub OptionsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Unitselection.Click
         ' Runs for Unitselection clicks. Without MdiParent, UnitSel opens as its own top-level
@@ -127,49 +90,13 @@ Partial Public Class Mainform
         StockStatementNEW.MdiParent = Me
         StockStatementNEW.Show()
     End Sub
-    Private Sub PurchaseDownload_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Pdcset.Click
-        ' Runs for Pdcset clicks and opens the PDC settings window.
-        Dim PDCSetting As New PDCSetting
-        PDCSetting.MdiParent = Me
-        PDCSetting.Show()
-    End Sub
 
-    Private Sub BillwiseSales_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        ' Opens Billsale, a different type from SalRegDet, which the bill-wise sales menu item
-        ' opens.
-        Dim billsale As New Billsale
-        billsale.MdiParent = Me
-        billsale.Show()
-    End Sub
 
-    Private Sub UpdateMaster_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PDCIN.Click
-        ' Runs for PDCIN clicks. A new PDCIn window opens on every click.
-        Dim save As New PDCIn
-        save.MdiParent = Me
-        save.Show()
-    End Sub
-    Private Sub Re_Ordering_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cheque_clearing_entry.Click
-        ' Runs for Cheque_clearing_entry clicks. An already open ChequeReal window is left as it
-        ' is, and a new one is created only otherwise.
-        If isOpened(ChequeReal) Then
-
-        Else
-            Dim form As New ChequeReal
-            form.MdiParent = Me
-            form.Show()
-        End If
-    End Sub
 
     Private Sub EwfBranchMnu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PDCMenu.Click
     End Sub
 
 
-    Private Sub Adhoc_Register_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        ' AdhocRegNew is also opened by the AdhocPendingRegister menu item.
-        Dim product As New AdhocRegNew
-        product.MdiParent = Me
-        product.Show()
-    End Sub
 
 
     Private Sub Mnu11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Account_Master.Click
@@ -184,13 +111,6 @@ Partial Public Class Mainform
     End Sub
 
 
-    Private Sub SalesmanwiseDetailsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        ' Opens the same form type as the SalesManWiseSales menu, and each call creates its own
-        ' window.
-        Dim form As New SalesmanwiseDetails
-        form.MdiParent = Me
-        form.Show()
-    End Sub
 
     Private Sub GrnCancelToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BranchwisePaymentvoucher.Click
         ' Runs for BranchwisePaymentvoucher clicks. Only one window is opened while isOpened
@@ -214,14 +134,6 @@ Partial Public Class Mainform
         form.Show()
     End Sub
 
-    Private Sub ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        ' purchaseregbillwise is the same type as PurchaseRegBillwise, which the BillWisePurhase
-        ' menu also opens.
-        Dim form As New purchaseregbillwise
-        form.MdiParent = Me
-        form.Show()
-
-    End Sub
 
     Private Sub GrnEditToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles branchwisereceiptvoucher.Click
         ' Runs for branchwisereceiptvoucher clicks. It uses the same single-window check as the
@@ -301,25 +213,8 @@ Partial Public Class Mainform
 
     End Sub
 
-    Private Sub Trialbalance_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Trialbalance.Click
-        Dim form As New TBNew
 
-        form.MdiParent = Me
-        form.Show()
-    End Sub
 
-    Private Sub Pnl_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Pnl.Click
-        Dim form As New PNLNew
-
-        form.MdiParent = Me
-        form.Show()
-    End Sub
-
-    Private Sub Balancesheet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Balancesheet.Click
-        Dim form As New BsheetNew
-        form.MdiParent = Me
-        form.Show()
-    End Sub
     Private Sub OutstandingPaymentToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OutstandingPaymentToolStripMenuItem.Click
         Dim form As New OutPayNew
 
@@ -353,11 +248,6 @@ Partial Public Class Mainform
         form.Show()
     End Sub
 
-    Private Sub LedgerOutstandingToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LedgerOutstandingToolStripMenuItem.Click
-        Dim form As New SDOUTNew
-        form.MdiParent = Me
-        form.Show()
-    End Sub
 
     Private Sub UnadjustedReceiptToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UnadjustedReceiptToolStripMenuItem.Click
         Dim form As New UnAdjRct
@@ -365,32 +255,12 @@ Partial Public Class Mainform
         form.Show()
     End Sub
 
-    Private Sub BankPassBookToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BankPassBookToolStripMenuItem.Click
-        Dim form As New Passbook
-        form.MdiParent = Me
-        form.Show()
-    End Sub
 
-    Private Sub BankReconciliationReportToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BankReconciliationReportToolStripMenuItem.Click
-        Dim form As New BRSNew
-        form.MdiParent = Me
-        form.Show()
-    End Sub
 
     Private Sub BranchwiseTrialBalanceToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Mgmnrpt.Click
     End Sub
 
-    Private Sub CashFlowToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CashFlowToolStripMenuItem.Click
-        Dim form As New CashFlowNew
-        form.MdiParent = Me
-        form.Show()
-    End Sub
 
-    Private Sub FundFlowToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FundFlowToolStripMenuItem.Click
-        Dim form As New Fundflow
-        form.MdiParent = Me
-        form.Show()
-    End Sub
 
     Private Sub SchedulesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SchedulesToolStripMenuItem.Click
         Dim form As New SCHNew
@@ -398,17 +268,7 @@ Partial Public Class Mainform
         form.Show()
     End Sub
 
-    Private Sub TransactionListToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TransactionListToolStripMenuItem.Click
-        Dim form As New TrnListNew
-        form.MdiParent = Me
-        form.Show()
-    End Sub
 
-    Private Sub InterestCalculationToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InterestCalculationToolStripMenuItem.Click
-        Dim form As New IntcalNew
-        form.MdiParent = Me
-        form.Show()
-    End Sub
 
     Private Sub SalesRegisterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalesRegisterToolStripMenuItem.Click
         ' This is the accounts sales register. SalesRegisterToolStripMenuItem1 is a separate item
@@ -446,20 +306,10 @@ Partial Public Class Mainform
         form.Show()
     End Sub
 
-    Private Sub accextract_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles accextract.Click
-        Dim form As New Extract
-        form.MdiParent = Me
-        form.Show()
-    End Sub
 
 
     Private Sub Intsta_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Intsta.Click
         Dim form As New IntSta
-        form.MdiParent = Me
-        form.Show()
-    End Sub
-    Private Sub PDCINRegisterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PDCINRegisterToolStripMenuItem.Click
-        Dim form As New PDCInreg
         form.MdiParent = Me
         form.Show()
     End Sub
@@ -468,17 +318,7 @@ Partial Public Class Mainform
         form.MdiParent = Me
         form.Show()
     End Sub
-    Private Sub PDCRealisationToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PDCRealisationToolStripMenuItem.Click
-        Dim form As New PDCReal
-        form.MdiParent = Me
-        form.Show()
-    End Sub
 
-    Private Sub SalesmanMasterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalesmanMasterToolStripMenuItem.Click
-        Dim form As New SalesManMaster
-        form.MdiParent = Me
-        form.Show()
-    End Sub
 
     Private Sub ProductMasterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProductMasterToolStripMenuItem.Click
         Dim form As New ProctMaster
@@ -486,18 +326,7 @@ Partial Public Class Mainform
         form.Show()
     End Sub
 
-    Private Sub GroupMasterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GroupMasterToolStripMenuItem.Click
-        Dim form As New ProductGroupMaster
-        form.MdiParent = Me
-        form.Show()
 
-    End Sub
-
-    Private Sub SubGroupMasterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SubGroupMasterToolStripMenuItem.Click
-        Dim form As New ProductGroupSubMaster
-        form.MdiParent = Me
-        form.Show()
-    End Sub
 
     Private Sub SubCategoryMasterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SubCategoryMasterToolStripMenuItem.Click
         Dim form As New ProductSubCat
@@ -506,23 +335,8 @@ Partial Public Class Mainform
     End Sub
 
 
-    Private Sub CompanyMasterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CompanyMasterToolStripMenuItem.Click
-        Dim form As New CompanyMaster
-        form.MdiParent = Me
-        form.Show()
-    End Sub
 
-    Private Sub CustomerMasterToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CustomerMasterToolStripMenuItem.Click
-        Dim form As New Cusmas
-        form.MdiParent = Me
-        form.Show()
-    End Sub
 
-    Private Sub SupplierMasterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SupplierMasterToolStripMenuItem.Click
-        Dim form As New Supmas
-        form.MdiParent = Me
-        form.Show()
-    End Sub
 
     Private Sub TaxFileToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TaxFileToolStripMenuItem.Click
         Dim form As New PtaxMaster
@@ -621,35 +435,10 @@ Partial Public Class Mainform
         form.Show()
     End Sub
 
-    Private Sub BillCopyToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BillCopyToolStripMenuItem.Click
-        Dim form As New Billcopy
-        form.MdiParent = Me
-        form.Show()
-    End Sub
 
-    Private Sub BillCancelToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BillCancelToolStripMenuItem.Click
-        Dim form As New Billcancel
-        form.MdiParent = Me
-        form.Show()
-    End Sub
 
-    Private Sub TransferCopyToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TransferCopyToolStripMenuItem.Click
-        Dim form As New Tfrcopy
-        form.MdiParent = Me
-        form.Show()
-    End Sub
 
-    Private Sub TransferCancelToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TransferCancelToolStripMenuItem.Click
-        Dim form As New Tfrcancel
-        form.MdiParent = Me
-        form.Show()
-    End Sub
 
-    Private Sub ItemListToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ItemListToolStripMenuItem.Click
-        Dim form As New ProductlistNew
-        form.MdiParent = Me
-        form.Show()
-    End Sub
 
     Private Sub CustomerListToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CustomerListToolStripMenuItem.Click
         Dim form As New Cuslist
@@ -662,62 +451,18 @@ Partial Public Class Mainform
         form.MdiParent = Me
         form.Show()
     End Sub
-    Private Sub CompanyGroupSubGroupListToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CompanyGroupSubGroupListToolStripMenuItem.Click
-        Dim form As New ComGrpSgrplist
-        form.MdiParent = Me
-        form.Show()
-    End Sub
 
-    Private Sub ComboListToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboListToolStripMenuItem.Click
-        Dim form As New Combolist
-        form.MdiParent = Me
-        form.Show()
-    End Sub
 
-    Private Sub SubstituteListToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SubstituteListToolStripMenuItem.Click
-        Dim form As New Sublist
-        form.MdiParent = Me
-        form.Show()
-    End Sub
 
-    Private Sub SalesRegisterToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalesRegisterToolStripMenuItem1.Click
-        ' Distinct from SalesRegisterToolStripMenuItem, which opens AcSalesRegNew.
-        Dim form As New SalesRegisterNew
-        form.MdiParent = Me
-        form.Show()
-    End Sub
 
-    Private Sub BillwiseSalesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BillwiseSalesToolStripMenuItem.Click
-        ' Bill-wise sales opens SalRegDet.
-        Dim form As New SalRegDet
-        form.MdiParent = Me
-        form.Show()
-    End Sub
 
-    Private Sub SalesReturnRegisterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalesReturnRegisterToolStripMenuItem.Click
-        ' Separate from the accounts sales return register, which opens AcSalesRetRegNew.
-        Dim form As New SalesRetRegisterNew
-        form.MdiParent = Me
-        form.Show()
-    End Sub
 
-    Private Sub SalesReturnDetailedRegisterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalesReturnDetailedRegisterToolStripMenuItem.Click
-        Dim form As New SRetRegDet
-        form.MdiParent = Me
-        form.Show()
-    End Sub
     Private Sub CancelledBillsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CancelledBillsToolStripMenuItem.Click
         Dim form As New CancelledReport
         form.MdiParent = Me
         form.Show()
     End Sub
 
-    Private Sub DeptWiseSalesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeptWiseSalesToolStripMenuItem.Click
-        ' The variable here is named forms. It holds only this new instance.
-        Dim forms As New deptwisesales
-        forms.MdiParent = Me
-        forms.Show()
-    End Sub
 
     Private Sub PendingDCToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PendingDCToolStripMenuItem.Click
         Dim form As New DcPending
@@ -726,50 +471,11 @@ Partial Public Class Mainform
         form.Show()
     End Sub
 
-    Private Sub DCRegisterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DCRegisterToolStripMenuItem.Click
-        Dim form As New DcRegister
-        form.MdiParent = Me
-        form.Show()
-    End Sub
-    Private Sub DCRegisterDetailedToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DCRegisterDetailedToolStripMenuItem.Click
-        Dim form As New DCRegDet
-        form.MdiParent = Me
-        form.Show()
 
-    End Sub
 
-    Private Sub SalesSummaryToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalesSummaryToolStripMenuItem.Click
-        ' The sales summary menu opens salesmanwise. SalesManWiseSales opens SalesmanwiseDetails.
-        Dim form As New salesmanwise
-        form.MdiParent = Me
-        form.Show()
-    End Sub
 
-    Private Sub SalesManWiseSalesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalesManWiseSalesToolStripMenuItem.Click
-        ' Also opened from SalesmanwiseDetailsToolStripMenuItem_Click. Each click adds another
-        ' window.
-        Dim form As New SalesmanwiseDetails
-        form.MdiParent = Me
-        form.Show()
-    End Sub
 
-    Private Sub QuotationRegisterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles QuotationRegisterToolStripMenuItem.Click
-        Dim form As New QTNRegNew
-        form.MdiParent = Me
-        form.Show()
-    End Sub
 
-    Private Sub QuotationStatusToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles QuotationStatusToolStripMenuItem.Click
-        Dim form As New QuoteStatus
-        form.MdiParent = Me
-        form.Show()
-    End Sub
-
-    Private Sub ToolStripMenuquotdetreg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuquotdetreg.Click
-        Dim form As New QuotDetReg
-        form.MdiParent = Me
-        form.Show()
-    End Sub
 
 
 
@@ -779,20 +485,7 @@ Partial Public Class Mainform
         form.Show()
     End Sub
 
-    Private Sub TransferRegisterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TransferRegisterToolStripMenuItem.Click
-        Dim form As New TfrRegisterNew
-        form.MdiParent = Me
-        form.Show()
-    End Sub
 
-    ''' <summary>
-    ''' Like Aclist, TfrRegDet names both the menu field and the form type created here.
-    ''' </summary>
-    Private Sub TfrRegDet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TfrRegDet.Click
-        Dim form As New TfrRegDet
-        form.MdiParent = Me
-        form.Show()
-    End Sub
 
     Private Sub Repprosale_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Repprosale.Click
         Dim form As New RepwiseCusSales
@@ -800,25 +493,8 @@ Partial Public Class Mainform
         form.Show()
     End Sub
 
-    Private Sub ToolStripMthsale_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMthsale.Click
-        Dim form As New MthSalesNew
-        form.MdiParent = Me
-        form.Show()
-    End Sub
 
-    Private Sub ProductwiseCustomerwiseMonthwisesales_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProductwiseCustomerwiseMonthwisesales.Click
-        Dim form As New ProCusMthSales
-        form.MdiParent = Me
-        form.Show()
-    End Sub
 
-    Private Sub PurchaseRegisterToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PurchaseRegisterToolStripMenuItem.Click
-        ' The purchase register in the purchase menu opens PurchaseRegNew. The accounts purchase
-        ' register opens AcPurRegNew.
-        Dim form As New PurchaseRegNew
-        form.MdiParent = Me
-        form.Show()
-    End Sub
 
     Private Sub PurchaseReturnRegisterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PurchaseReturnRegisterToolStripMenuItem.Click
         ' Separate from the accounts purchase return register, which opens AcPretRegNew.
@@ -827,17 +503,7 @@ Partial Public Class Mainform
         form.Show()
     End Sub
 
-    Private Sub AdhocPendingRegisterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AdhocPendingRegisterToolStripMenuItem.Click
-        Dim form As New AdhocRegNew
-        form.MdiParent = Me
-        form.Show()
-    End Sub
 
-    Private Sub BillWisePurhaseToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BillWisePurhaseToolStripMenuItem.Click
-        Dim form As New PurchaseRegBillwise
-        form.MdiParent = Me
-        form.Show()
-    End Sub
 
     Private Sub StockStatementToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StockStatementToolStripMenuItem.Click
         ' StockStatement_Click opens this same form type.
@@ -846,30 +512,10 @@ Partial Public Class Mainform
         form.Show()
     End Sub
 
-    Private Sub StockLedgerToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StockLedgerToolStripMenuItem.Click
-        Dim form As New StockLedger
-        form.MdiParent = Me
-        form.Show()
-    End Sub
-
-    Private Sub ComboLedgerToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboLedgerToolStripMenuItem.Click
-        Dim form As New ComboLedger
-        form.MdiParent = Me
-        form.Show()
-    End Sub
 
 
-    Private Sub BranchWiseStockToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BranchWiseStockToolStripMenuItem.Click
-        Dim form As New BranchwiseStock
-        form.MdiParent = Me
-        form.Show()
-    End Sub
 
-    Private Sub ExpiryListToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExpiryListToolStripMenuItem.Click
-        Dim form As New ExpList
-        form.MdiParent = Me
-        form.Show()
-    End Sub
+
 
     Private Sub NonMovingItemsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NonMovingItemsToolStripMenuItem.Click
         Dim form As New Nonmov
@@ -877,11 +523,6 @@ Partial Public Class Mainform
         form.Show()
     End Sub
 
-    Private Sub UpdatedPDTStockReportToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UpdatedPDTStockReportToolStripMenuItem.Click
-        Dim form As New UPDStocklist
-        form.MdiParent = Me
-        form.Show()
-    End Sub
 
     Private Sub DateWiseGPToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DateWiseGPToolStripMenuItem.Click
         ' GpDate is the date-wise GP form opened from this menu.
@@ -890,12 +531,6 @@ Partial Public Class Mainform
         form.Show()
     End Sub
 
-    Private Sub ProductWiseGPToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProductWiseGPToolStripMenuItem.Click
-        ' Product-wise GP opens GPProdNew.
-        Dim form As New GPProdNew
-        form.MdiParent = Me
-        form.Show()
-    End Sub
 
     Private Sub BillWiseGPToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BillWiseGPToolStripMenuItem.Click
         ' GpBil is the bill-wise GP form opened from this menu.
@@ -904,19 +539,7 @@ Partial Public Class Mainform
         form.Show()
     End Sub
 
-    Private Sub CustomerWiseGPToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CustomerWiseGPToolStripMenuItem.Click
-        ' Customer-wise GP opens GPCUS.
-        Dim frm As New GPCUS
-        frm.MdiParent = Me
-        frm.Show()
-    End Sub
 
-    Private Sub DeliveryMasterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeliveryMasterToolStripMenuItem.Click
-        ' Delivery master is handled by DispatchMaster.
-        Dim frm As New DispatchMaster
-        frm.MdiParent = Me
-        frm.Show()
-    End Sub
 
     Private Sub DeliveryEntryToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeliveryEntryToolStripMenuItem.Click
         ' Delivery entry is handled by DispatchUpdater.
@@ -925,18 +548,7 @@ Partial Public Class Mainform
         frm.Show()
     End Sub
 
-    Private Sub LocationMasterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LocationMasterToolStripMenuItem.Click
-        Dim form As New Location
-        form.MdiParent = Me
-        form.Show()
-    End Sub
 
-    Private Sub LocationIssueToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LocationIssueToolStripMenuItem.Click
-        ' The location issue menu opens Locissue.
-        Dim form As New Locissue
-        form.MdiParent = Me
-        form.Show()
-    End Sub
 
     Private Sub LocationIssueToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LocationIssueToolStripMenuItem1.Click
         ' LocationIssueToolStripMenuItem1 opens LocReturn, not a second issue form.

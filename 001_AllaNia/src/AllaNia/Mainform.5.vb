@@ -20,17 +20,7 @@ Partial Public Class Mainform
         bc.Show()
     End Sub
 
-    Private Sub BarcodePrintToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BarcodePrintToolStripMenuItem.Click
-        Dim bc As New Barcode
-        bc.MdiParent = Me
-        bc.Show()
-    End Sub
 
-    Private Sub PDTConversionToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PDTConversionToolStripMenuItem.Click
-        Dim frm As New StockEntry
-        frm.MdiParent = Me
-        frm.Show()
-    End Sub
 
     Private Sub StockDifferenceListToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StockDifferenceListToolStripMenuItem.Click
         Dim ds As New Difflist
@@ -45,23 +35,8 @@ Partial Public Class Mainform
         ds.Show()
     End Sub
 
-    Private Sub ComboPackEntryToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboPackEntryToolStripMenuItem.Click
-        Dim ds As New CombopackNew
-        ds.MdiParent = Me
-        ds.Show()
-    End Sub
 
-    Private Sub RateContractToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RateContractToolStripMenuItem.Click
-        Dim ds As New RTCont
-        ds.MdiParent = Me
-        ds.Show()
-    End Sub
 
-    Private Sub PackChangeToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PackChangeToolStripMenuItem.Click
-        Dim P As New PackChange
-        P.MdiParent = Me
-        P.Show()
-    End Sub
 
     Private Sub RateAndRackUpdateToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RateAndRackUpdateToolStripMenuItem.Click
         Dim ds As New RackNRate
@@ -75,11 +50,6 @@ Partial Public Class Mainform
         EB.Show()
     End Sub
 
-    Private Sub MinusAdjustmentToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MinusAdjustmentToolStripMenuItem.Click
-        Dim m As New Minus
-        m.MdiParent = Me
-        m.Show()
-    End Sub
 
     Private Sub JobInwardToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles JobInwardToolStripMenuItem.Click
         Dim jin As New JOBINWARD
@@ -100,11 +70,6 @@ Partial Public Class Mainform
 
     End Sub
 
-    Private Sub JobStockStatementToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles JobStockStatementToolStripMenuItem.Click
-        Dim j As New JobStockStatement
-        j.MdiParent = Me
-        j.Show()
-    End Sub
 
     Private Sub JobImportStockInToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles JobImportStockInToolStripMenuItem.Click
         Dim j As New JobImport
@@ -118,11 +83,6 @@ Partial Public Class Mainform
         j.Show()
     End Sub
 
-    Private Sub IncomeExpprofit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles IncomeExpprofit.Click
-        Dim frmDashBoardFrm As DashBoardFrm = New DashBoardFrm()
-        frmDashBoardFrm.MdiParent = Me
-        frmDashBoardFrm.Show()
-    End Sub
 
     Private Sub Entryperioset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Entryperioset.Click
         Dim d As New ENTRYPERIOD
@@ -130,12 +90,6 @@ Partial Public Class Mainform
         d.Show()
     End Sub
 
-    Private Sub QtnDetReg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles QtnDetReg.Click
-        Dim q As New QuotDetReg
-
-        q.MdiParent = Me
-        q.Show()
-    End Sub
 
     Private Sub Purchase_Return_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Purchase_Return.Click
         ' When isOpened returns True, the handler exits before any window is created. The argument
@@ -150,23 +104,8 @@ Partial Public Class Mainform
         PV.Show()
 
     End Sub
-    Private Sub TypewiseSalesReg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TypewiseSalesReg.Click
-        Dim X1 As New TypewiseSales
-        X1.MdiParent = Me
-        X1.Show()
-    End Sub
 
-    Private Sub PurchaseApprovalToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PurchaseApprovalToolStripMenuItem.Click
-        Dim frm As New Tracking
-        frm.MdiParent = Me
-        frm.Show()
-    End Sub
 
-    Private Sub BusinessUnitToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BusinessUnitToolStripMenuItem.Click
-        Dim frm As New BunitMas
-        frm.MdiParent = Me
-        frm.Show()
-    End Sub
 
 
     Private Sub MtyUnitTb_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MtyUnitTb.Click
@@ -176,29 +115,9 @@ Partial Public Class Mainform
     End Sub
 
 
-    Private Sub MPnl_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MPnl.Click
-        Dim Mtyu As New BRPNL
-        Mtyu.MdiParent = Me
-        Mtyu.Show()
-    End Sub
 
-    Private Sub StockMovementToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StockMovementToolStripMenuItem.Click
-        Dim x As New StockMovement
-        x.MdiParent = Me
-        x.Show()
-    End Sub
 
-    Private Sub PendingTransferToUpdateToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PendingTransferToUpdateToolStripMenuItem.Click
-        Dim f As New UnUpdReg
-        f.MdiParent = Me
-        f.Show()
-    End Sub
 
-    Private Sub SalesFlashToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalesFlashToolStripMenuItem.Click
-        Dim x As New SalesFlash
-        x.MdiParent = Me
-        x.Show()
-    End Sub
 
     ''' <summary>
     ''' The Handles clause, not the method name, binds this handler. It runs for
@@ -244,23 +163,8 @@ Partial Public Class Mainform
         bjv.Show()
     End Sub
 
-    Private Sub StockAdjustmentReportToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StockAdjustmentReportToolStripMenuItem.Click
-        Dim ds As New StkAdjListNew
-        ds.MdiParent = Me
-        ds.Show()
-    End Sub
 
-    Private Sub BatchwiseStockStatementToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BatchwiseStockStatementToolStripMenuItem.Click
-        Dim ds As New BatchstockNew
-        ds.MdiParent = Me
-        ds.Show()
-    End Sub
 
-    Private Sub BranchWiseStockToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BranchWiseStockToolStripMenuItem1.Click
-        Dim ds As New BranchwiseStock
-        ds.MdiParent = Me
-        ds.Show()
-    End Sub
 
 
     Private Sub BranchwisePDCInToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BranchwisePDCInToolStripMenuItem.Click
@@ -316,11 +220,6 @@ Partial Public Class Mainform
     End Sub
 
 
-    Private Sub CollectionStatementToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CollectionStatementToolStripMenuItem.Click
-        Dim Ad As New ColSta
-        Ad.MdiParent = Me
-        Ad.Show()
-    End Sub
 
     Private Sub Contravoucher_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Contravoucher.Click
         ' ContraXgrid uses the same guard: isOpened is checked before a new window is built.
@@ -342,11 +241,6 @@ Partial Public Class Mainform
         Dim co As New CRNote
         co.MdiParent = Me
         co.Show()
-    End Sub
-    Private Sub BrwiseLedBal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BrwiseLedBal.Click
-        Dim F As New BrLedBalance
-        F.MdiParent = Me
-        F.Show()
     End Sub
 
     Private Sub ReToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReToolStripMenuItem.Click
@@ -386,23 +280,8 @@ Partial Public Class Mainform
         Shell("Calc.exe", AppWinStyle.MinimizedFocus)
     End Sub
 
-    Private Sub PendingPurchaseOrderToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PendingPurchaseOrderToolStripMenuItem.Click
-        Dim p As New PendPuOrd
-        p.MdiParent = Me
-        p.Show()
-    End Sub
 
-    Private Sub PendingOrderDeletionToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PendingOrderDeletionToolStripMenuItem.Click
-        Dim l As New LPODeletion
-        l.MdiParent = Me
-        l.Show()
-    End Sub
 
-    Private Sub GrnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GrnCancel.Click
-        Dim GRC As New GRNCancel
-        GRC.MdiParent = Me
-        GRC.Show()
-    End Sub
 
     Private Sub profitCentreReport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles profitCentreReport.Click
         Dim pft As New ProIncExp
@@ -412,41 +291,11 @@ Partial Public Class Mainform
 
     End Sub
 
-    Private Sub DailyTrn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DailyTrn.Click
-        Dim postform As New DailyTrn
-        postform.MdiParent = Me
-        postform.Show()
-    End Sub
 
-    Private Sub PurchaseRegisterImportToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PurchaseRegisterImportToolStripMenuItem.Click
-        Dim p As New ImportPuReg
-        p.MdiParent = Me
-        p.Show()
-    End Sub
 
-    Private Sub DocumentNoInitilizationToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DocumentNoInitilizationToolStripMenuItem.Click
-        Dim p As New VoucherInit
-        p.MdiParent = Me
-        p.Show()
-    End Sub
 
-    Private Sub salesordrpt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles salesordrpt.Click
-        Dim s As New SalesOrderRegister
-        s.MdiParent = Me
-        s.Show()
-    End Sub
 
-    Private Sub IndentReportToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles IndentReportToolStripMenuItem.Click
-        Dim s As New IndentReport
-        s.MdiParent = Me
-        s.Show()
-    End Sub
 
-    Private Sub IndentDel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles IndentDel.Click
-        Dim s As New IndentDeletion
-        s.MdiParent = Me
-        s.Show()
-    End Sub
 
     Private Sub BranchChangeToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
     End Sub
@@ -457,11 +306,6 @@ Partial Public Class Mainform
         frmBcnge.Show()
     End Sub
 
-    Private Sub FirmwiseStock_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FirmwiseStock.Click
-        Dim frmGS As New GlobalStock
-        frmGS.MdiParent = Me
-        frmGS.Show()
-    End Sub
 
     Private Sub RptMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RptMenu.Click
     End Sub
@@ -504,11 +348,6 @@ Partial Public Class Mainform
         ToolStripStatusLabel1.Text = ""
     End Sub
 
-    Private Sub ConsolidatedPOToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ConsolidatedPOToolStripMenuItem.Click
-        Dim frm1 As PoAnalysis = New PoAnalysis()
-        frm1.MdiParent = Me
-        frm1.Show()
-    End Sub
 
     Private Sub POSBillingToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles POSBillingToolStripMenuItem.Click
         Dim frm1 As New POSNEW
@@ -517,17 +356,7 @@ Partial Public Class Mainform
     End Sub
 
 
-    Private Sub MacidSettingToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MacidSettingToolStripMenuItem.Click
-        Dim frm1 As New Macid
-        frm1.MdiParent = Me
-        frm1.Show()
-    End Sub
 
-    Private Sub Uncleared_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Uncleared.Click
-        Dim frm1 As New Unclearedcheques
-        frm1.MdiParent = Me
-        frm1.Show()
-    End Sub
 
 
     Private Sub OfferMasterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OfferMasterToolStripMenuItem.Click
@@ -536,11 +365,6 @@ Partial Public Class Mainform
         frm1.Show()
     End Sub
 
-    Private Sub OfferSettingsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OfferSettingsToolStripMenuItem.Click
-        Dim frm1 As New OfferLink
-        frm1.MdiParent = Me
-        frm1.Show()
-    End Sub
 
     Private Sub ClosingEntryCreationToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ClosingEntryCreationToolStripMenuItem.Click
         Dim I As New Closingentrycreation
@@ -550,11 +374,6 @@ Partial Public Class Mainform
 
     End Sub
 
-    Private Sub DisagreedVoucherToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DisagreedVoucherToolStripMenuItem.Click
-        Dim ds As New Disagreed
-        ds.MdiParent = Me
-        ds.Show()
-    End Sub
     Private Sub GSTR1B2BToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GSTR1B2BToolStripMenuItem.Click
         Dim ds As New GSTR1B2B
         ds.MdiParent = Me
@@ -568,17 +387,7 @@ Partial Public Class Mainform
         ds.Show()
     End Sub
 
-    Private Sub GSTR1HSNToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GSTR1HSNToolStripMenuItem.Click
-        Dim ds As New GSTR1HSNNEW
-        ds.MdiParent = Me
-        ds.Show()
-    End Sub
 
-    Private Sub BackupToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BackupToolStripMenuItem.Click
-        Dim frm1 As New Backup
-        frm1.MdiParent = Me
-        frm1.Show()
-    End Sub
 
     Private Sub ACPOSTPO_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ACPOSTPO.Click
         Dim frm1 As New AcPost
@@ -591,38 +400,8 @@ Partial Public Class Mainform
         frm1.MdiParent = Me
         frm1.Show()
     End Sub
-    Private Sub Einv_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Einv.Click
-        Dim frm1 As New EINVUpload
-        frm1.MdiParent = Me
-        frm1.Show()
-    End Sub
-    Private Sub SalesmanMasterToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalesmanMasterToolStripMenuItem1.Click
-        Dim f As New SalesManMaster
-        f.MdiParent = Me
-        f.Show()
-    End Sub
-    Private Sub EinvCopy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EinvCopy.Click
-        Dim frm1 As New EINV
-        frm1.MdiParent = Me
-        frm1.Show()
-    End Sub
-    Private Sub Ecrncopy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Ecrncopy.Click
-        Dim frm1 As New ECRN
-        frm1.MdiParent = Me
-        frm1.Show()
-    End Sub
 
-    Private Sub LoyaltyTypesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LoyaltyTypesToolStripMenuItem.Click
-        Dim C As New LoyaltyType
-        C.MdiParent = Me
-        C.Show()
-    End Sub
 
-    Private Sub LoyaltyMasterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LoyaltyMasterToolStripMenuItem.Click
-        Dim C As New LoyaltyMas
-        C.MdiParent = Me
-        C.Show()
-    End Sub
 
     Private Sub LoyaltyLedgerToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LoyaltyLedgerToolStripMenuItem.Click
         Dim C As New LoyaltyLedger
@@ -630,29 +409,9 @@ Partial Public Class Mainform
         C.Show()
     End Sub
 
-    Private Sub LoyaltyReportToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LoyaltyReportToolStripMenuItem.Click
-        Dim C As New LoyaltyReport
-        C.MdiParent = Me
-        C.Show()
-    End Sub
 
-    Private Sub RedeemPointToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RedeemPointToolStripMenuItem.Click
-        Dim C As New Redeem
-        C.MdiParent = Me
-        C.Show()
-    End Sub
 
-    Private Sub LoyaltySumaryToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LoyaltySumaryToolStripMenuItem.Click
-        Dim C As New LoyaltySummary
-        C.MdiParent = Me
-        C.Show()
-    End Sub
 
-    Private Sub LoyaltyMasterListToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LoyaltyMasterListToolStripMenuItem.Click
-        Dim C As New Loyaltylist
-        C.MdiParent = Me
-        C.Show()
-    End Sub
 
     Private Sub BalanceSheetConsolidatedToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BalanceSheetConsolidatedToolStripMenuItem.Click
         Dim C As New BRBSHEET

@@ -262,7 +262,7 @@ Module ModuleSrch
         If Len(Trim(Qr)) <> 0 Then sQuery = sQuery & " where " & Qr
         Search.RtnControl = Pctrl
         ' Set before SearchData, so the window starts as wide as the main form.
-        Search.Width = My.Forms.MainFormOLD.Width
+        Search.Width = My.Forms.Mainform.Width
         If (m_Sysc.Partno = 1) Then
             sHead = "Part No                        |Name                                 |Stock            |Se.Rate   |C.Price     |Rack         |Code        "
 

@@ -9,7 +9,7 @@ Partial Public Class Patch
     End Sub
 
     Private Sub Patch_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
-        Me.Icon = MainFormOLD.Icon
+        Me.Icon = Mainform.Icon
     End Sub
 
     Private Sub Btngrp_Click(sender As Object, e As EventArgs) Handles Btngrp.Click

@@ -322,7 +322,7 @@ Partial Public Class RentReturn
 
             Me.Dispose()
 
-            My.Forms.MainFormOLD.LBLSTATUS2.Text = ""
+            My.Forms.Mainform.ToolStripStatusLabel1.Text = ""
         Else
             ' Answering No keeps the form open.
             e.Cancel = True

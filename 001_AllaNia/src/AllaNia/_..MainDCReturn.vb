@@ -391,7 +391,7 @@ L1:
             PoleDisplay(Mid("       COUNTER" & StrDup(20, " "), 1, 20) & Mid("       CLOSED" & StrDup(20, " "), 1, 20), 0)
             Me.AutoValidate = Windows.Forms.AutoValidate.Disable
             Me.Dispose()
-            MainFormOLD.LBLSTATUS2.Text = ""
+            Mainform.ToolStripStatusLabel1.Text = ""
         Else
             e.Cancel = True
         End If
@@ -439,7 +439,7 @@ L1:
 
         DbService1.Url = m_URL
         syscFn.GET_SETTINGS(Sysc, DbService1)
-        MainFormOLD.LBLSTATUS2.Text = "F5-Customer Last Rate"
+        Mainform.ToolStripStatusLabel1.Text = "F5-Customer Last Rate"
         NoPort = False
         NoPoleDisp = False
         NoPort = True

@@ -3,7 +3,8 @@ Option Explicit On
 
 Namespace My
 
-    'The program's settings (My.Settings). Values come from allaNia.exe.config, with the defaults below.
+    'The program's settings (My.Settings). Values come from allaNia.exe.config, with the defaults below:
+    'the service URL, the master (company/user) catalog and the master login that gives m_MasCode.
     Partial Friend NotInheritable Class MySettings
         Inherits Global.System.Configuration.ApplicationSettingsBase
 
@@ -21,6 +22,54 @@ Namespace My
         Public ReadOnly Property WebServiceTest_DBService_DBService() As String
             Get
                 Return CType(Me("WebServiceTest_DBService_DBService"), String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),
+         Global.System.Configuration.DefaultSettingValueAttribute("127.0.0.1")>
+        Public ReadOnly Property UServer() As String
+            Get
+                Return CType(Me("UServer"), String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),
+         Global.System.Configuration.DefaultSettingValueAttribute("ALLANIAMAS")>
+        Public ReadOnly Property UDatabase() As String
+            Get
+                Return CType(Me("UDatabase"), String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),
+         Global.System.Configuration.DefaultSettingValueAttribute("allania")>
+        Public ReadOnly Property UUser() As String
+            Get
+                Return CType(Me("UUser"), String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),
+         Global.System.Configuration.DefaultSettingValueAttribute("allania")>
+        Public ReadOnly Property UPwd() As String
+            Get
+                Return CType(Me("UPwd"), String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),
+         Global.System.Configuration.DefaultSettingValueAttribute("MASTER")>
+        Public ReadOnly Property MasUser() As String
+            Get
+                Return CType(Me("MasUser"), String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),
+         Global.System.Configuration.DefaultSettingValueAttribute("master")>
+        Public ReadOnly Property MasPwd() As String
+            Get
+                Return CType(Me("MasPwd"), String)
             End Get
         End Property
     End Class

@@ -1,0 +1,772 @@
+' The menu handlers below open screens that aren't written yet: no class of the name they create
+' exists in the program. They were moved here from the other MainFormOLD pieces, lines unchanged; this
+' piece stays out of the build (a Compile Remove line in App.vbproj) until those screens exist.
+Namespace allaNia
+Partial Public Class MainFormOLD
+    Inherits System.Windows.Forms.Form
+
+    ' from MainFormOLD.3.vb: CurrencyMas, NarrationMaster, ProfitCentre
+    ''' <summary>
+    ''' Items are dispatched by their Name, not their Text, so the rights matching by Text and this
+    ''' dispatch can drift apart independently. Each click creates a new window instance, even if
+    ''' one is already open.
+    ''' </summary>
+    Private Sub FileMenu_DropDownItemClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs) Handles FileMenu.DropDownItemClicked
+
+        If e.ClickedItem.Name = "Currency_Master" Then
+            Dim CurrMas As New CurrencyMas
+            CurrMas.MdiParent = Me
+            CurrMas.Show()
+        ElseIf e.ClickedItem.Name = "Group_Master" Then
+            Dim GrpMas As New GroupMaster
+            GrpMas.MdiParent = Me
+            GrpMas.Show()
+        ElseIf e.ClickedItem.Name = "Profit_Centre" Then
+            Dim proCenter As New ProfitCentre
+            proCenter.MdiParent = Me
+            proCenter.Show()
+        ElseIf e.ClickedItem.Name = "Branch_Master" Then
+            Dim BranchMas As New BranchMasterOLD
+            BranchMas.MdiParent = Me
+            BranchMas.Show()
+        ElseIf e.ClickedItem.Name = "Settings" Then
+            Dim Setting As New Settings
+            Setting.MdiParent = Me
+            Setting.Show()
+        ElseIf e.ClickedItem.Name = "Narration_Master" Then
+            Dim NarrationMas As New NarrationMaster
+            NarrationMas.MdiParent = Me
+            NarrationMas.Show()
+        ElseIf e.ClickedItem.Name = "User_Admin" Then
+            Dim UserMas As New UserMas
+            UserMas.MdiParent = Me
+            UserMas.Show()
+        ElseIf e.ClickedItem.Name = "Exit" Then
+            End
+        Else
+        End If
+    End Sub
+
+    ' from MainFormOLD.4.vb: ChequeReal, ClosingVoucher
+    ''' <summary>
+    ''' Branches match e.ClickedItem.Name against each item's designer Name as a string. Renaming an
+    ''' item in the designer stops its window opening with no error. A name with no branch does
+    ''' nothing.
+    ''' </summary>
+    Private Sub TrnMenu_DropDownItemClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs) Handles TrnMenu.DropDownItemClicked
+        'vouchers
+        If e.ClickedItem.Name = "Branchwise_Journal_Voucher_MDR" Then
+            ' A voucher window opens only when ChkForm_Loaded returns False for the key passed.
+            ' Otherwise the click does nothing.
+            If ChkForm_Loaded("DRNote") = False Then
+                Dim M As New BRanchJvDebitVoucher
+                ' The right flag is set before Show. Show raises the form's Load, so code running
+                ' there already sees True. Nothing here resets the flag when the window closes.
+                m_RvRight = True
+                ' MdiParent is set before Show so the window appears inside the main window from
+                ' the start. Setting it requires this form to be an MDI container, else
+                ' ArgumentException.
+                M.MdiParent = Me
+                M.Show()
+            End If
+        ElseIf e.ClickedItem.Name = "Credit_Note" Then
+            If ChkForm_Loaded("DRNote") = False Then
+                Dim lform As New CRNote
+                m_RvRight = True
+                lform.MdiParent = Me
+                lform.Show()
+            End If
+        ElseIf e.ClickedItem.Name = "Debit_Note" Then
+            If ChkForm_Loaded("DRNote") = False Then
+                Dim lform As New DRNote
+                m_RvRight = True
+                lform.MdiParent = Me
+                lform.Show()
+            End If
+        ElseIf e.ClickedItem.Name = "Branchwise_Journal_Voucher_MCR" Then
+            If ChkForm_Loaded("BRJournalvoucher") = False Then
+                Dim M As New BRJvouCedit
+                m_RvRight = True
+                M.MdiParent = Me
+                M.Show()
+            End If
+        ElseIf e.ClickedItem.Name = "Branchwise_Receipt_Voucher" Then
+            If ChkForm_Loaded("BRReceiptvoucher") = False Then
+                Dim M As New BRReceiptvoucher
+                m_RvRight = True
+                M.MdiParent = Me
+                M.Show()
+            End If
+        ElseIf e.ClickedItem.Name = "Branchwise_Payment_Voucher" Then
+            If ChkForm_Loaded("BRPaymentvoucher") = False Then
+                Dim M As New BRPaymentvoucher
+                m_PvRight = True
+                M.MdiParent = Me
+                M.Show()
+            End If
+        ElseIf e.ClickedItem.Name = "Closing_Stock_Entry" Then
+            ' Closing stock, cheque clearing and opening voucher windows set no right flag, unlike
+            ' the other voucher branches.
+            If ChkForm_Loaded("ClosingVoucher") = False Then
+                Dim M As New ClosingVoucher
+                M.MdiParent = Me
+                M.Show()
+            End If
+        ElseIf e.ClickedItem.Name = "Cheque_Clearing_Entry" Then
+            If ChkForm_Loaded("ChequeReal") = False Then
+                Dim M As New ChequeReal
+                M.MdiParent = Me
+                M.Show()
+            End If
+        ElseIf e.ClickedItem.Name = "Receipt_Voucher" Then
+            If ChkForm_Loaded("ReceiptVoucher") = False Then
+                Dim M As New ReceiptVoucher
+                m_RvRight = True
+                M.MdiParent = Me
+                M.Show()
+            End If
+        ElseIf e.ClickedItem.Name = "Sales_Return" Then
+            If ChkForm_Loaded("SalesReturnvoucher") = False Then
+                Dim M As New SalesReturnvoucher
+                m_SrRight = True
+                M.MdiParent = Me
+                M.Show()
+            End If
+        ElseIf e.ClickedItem.Name = "Purchase_Return" Then
+            If ChkForm_Loaded("PurchaseReturnvoucher") = False Then
+                ' Here the flag is set even before the form is constructed, so the constructor
+                ' also sees True.
+                m_PrRight = True
+                Dim M As New PurchaseReturnvoucher
+                M.MdiParent = Me
+                M.Show()
+            End If
+        ElseIf e.ClickedItem.Name = "Payment_Voucher" Then
+            If ChkForm_Loaded("Paymentvoucher") = False Then
+                Dim M As New Paymentvoucher
+                m_PvRight = True
+                M.MdiParent = Me
+                M.Show()
+            End If
+        ElseIf e.ClickedItem.Name = "Journal_Voucher" Then
+            If ChkForm_Loaded("Journalvoucher") = False Then
+                Dim M As New Journalvoucher
+                m_JvRight = True
+                M.MdiParent = Me
+                M.Show()
+            End If
+        ElseIf e.ClickedItem.Name = "Purchase_Voucher" Then
+            If ChkForm_Loaded("Purchasevoucher") = False Then
+                Dim M As New Purchasevoucher
+                m_PuRight = True
+                M.MdiParent = Me
+                M.Show()
+            End If
+        ElseIf e.ClickedItem.Name = "Sales_Voucher" Then
+            If ChkForm_Loaded("Salesvoucher") = False Then
+                Dim M As New Salesvoucher
+                m_SvRight = True
+                M.MdiParent = Me
+                M.Show()
+            End If
+        ElseIf e.ClickedItem.Name = "Opening_Voucher" Then
+            If ChkForm_Loaded("Opvoucher") = False Then
+                Dim M As New Opvoucher
+                M.MdiParent = Me
+                M.Show()
+            Else
+            End If
+        End If
+    End Sub
+
+    ' from MainFormOLD.4.vb: Aclist, BRSNew, BsheetNew, CashFlowNew, Extract, Fundflow, IntcalNew, PNLNew, TBNew, TrnListNew
+    ''' <summary>
+    ''' Report windows have no loaded check, so each click opens another instance of the same
+    ''' report.
+    ''' </summary>
+    Private Sub ViewMenu_DropDownItemClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs) Handles ViewMenu.DropDownItemClicked
+        '///////////////////////////////////////REPORTS ///////////////////////////////////
+        If e.ClickedItem.Name = "Interest_Statement" Then
+            Dim M As New IntSta
+            M.MdiParent = Me
+            M.Show()
+        ElseIf e.ClickedItem.Name = "Account_Extract" Then
+            Dim M As New Extract
+            M.MdiParent = Me
+            M.Show()
+        ElseIf e.ClickedItem.Name = "AcPurchase_Return_Register" Then
+            Dim M As New AcPretRegNew
+            M.MdiParent = Me
+            M.Show()
+        ElseIf e.ClickedItem.Name = "Narration_Ledger" Then
+            Dim M As New NarLedger
+            M.MdiParent = Me
+            M.Show()
+        ElseIf e.ClickedItem.Name = "Ac_Purchase_Register" Then
+            Dim M As New AcPurRegNew
+            M.MdiParent = Me
+            M.Show()
+        ElseIf e.ClickedItem.Name = "AcSales_Return_Register" Then
+            Dim M As New AcSalesRetRegNew
+            M.MdiParent = Me
+            M.Show()
+        ElseIf e.ClickedItem.Name = "AcSales_Register" Then
+            Dim M As New AcSalesRegNew
+            M.MdiParent = Me
+            M.Show()
+        ElseIf e.ClickedItem.Name = "Interest_Calculation" Then
+            Dim M As New IntcalNew
+            M.MdiParent = Me
+            M.Show()
+        ElseIf e.ClickedItem.Name = "Transaction_List" Then
+            Dim M As New TrnListNew
+            M.MdiParent = Me
+            M.Show()
+        ElseIf e.ClickedItem.Name = "Schedules" Then
+            Dim M As New SCHNew
+            M.MdiParent = Me
+            M.Show()
+        ElseIf e.ClickedItem.Name = "Account_Master_List" Then
+            Dim M As New Aclist
+            M.MdiParent = Me
+            M.Show()
+        ElseIf e.ClickedItem.Name = "Cash_Flow" Then
+            Dim M As New CashFlowNew
+            M.MdiParent = Me
+            M.Show()
+        ElseIf e.ClickedItem.Name = "Fund_Flow" Then
+            Dim M As New Fundflow
+            M.MdiParent = Me
+            M.Show()
+        ElseIf e.ClickedItem.Name = "Branchwise_Trial_Balance" Then
+            Dim M As New BRBALNEW
+            M.MdiParent = Me
+            M.Show()
+        ElseIf e.ClickedItem.Name = "Bank_Reconciliation_Report" Then
+            Dim M As New BRSNew
+            M.MdiParent = Me
+            M.Show()
+        ElseIf e.ClickedItem.Name = "Day_Book" Then
+            Dim M As New DaybookNew
+            M.MdiParent = Me
+            M.Show()
+        ElseIf e.ClickedItem.Name = "Balance_Sheet" Then
+            Dim M As New BsheetNew
+            M.MdiParent = Me
+            M.Show()
+        ElseIf e.ClickedItem.Name = "Profit_And_Loss_Account" Then
+            Dim M As New PNLNew
+            M.MdiParent = Me
+            M.Show()
+        ElseIf e.ClickedItem.Name = "Ledger" Then
+            Dim M As New LedgerNew
+            M.MdiParent = Me
+            M.Show()
+        ElseIf e.ClickedItem.Name = "Trial_Balance" Then
+            Dim M As New TBNew
+            M.MdiParent = Me
+            M.Show()
+        End If
+    End Sub
+
+    ' from MainFormOLD.4.vb: ChangePswd
+    ''' <summary>
+    ''' Tool windows also open a fresh instance on every click. Unmatched names fall through to the
+    ''' empty Else.
+    ''' </summary>
+    Private Sub ToolsMenu_DropDownItemClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs) Handles ToolsMenu.DropDownItemClicked
+        If e.ClickedItem.Name = "Entry_Period_Settings" Then
+            Dim M As New ENTRYPERIOD
+            M.MdiParent = Me
+            M.Show()
+        ElseIf e.ClickedItem.Name = "Unit_Selection" Then
+            Dim M As New UnitSel
+            M.MdiParent = Me
+            M.Show()
+        ElseIf e.ClickedItem.Name = "Balance_Transfer" Then
+            Dim M As New BalanceTransfer
+            M.MdiParent = Me
+            M.Show()
+        ElseIf e.ClickedItem.Name = "Change_Password" Then
+            Dim M As New ChangePswd
+            M.MdiParent = Me
+            M.Show()
+        Else
+        End If
+    End Sub
+
+    ' from MainFormOLD.4.vb: CompanyMaster, ProductGroupMaster, ProductGroupSubMaster, SalesManMaster, Tfrcancel, Tfrcopy
+    ''' <summary>
+    ''' Billing, Branch_Transfer and DC all open the same Billing form and differ only in CmbBtyp
+    ''' index and caption.
+    ''' </summary>
+    Private Sub InventoryToolStripMenuItem_DropDownItemClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs) Handles InventoryMenu.DropDownItemClicked
+        If e.ClickedItem.Name = "Billing" Then
+            Dim M As New Billing
+            M.MdiParent = Me
+            ' The index must lie within CmbBtyp's items, else ArgumentOutOfRangeException. Setting
+            ' it raises SelectedIndexChanged before Show and Load. Index 0 keeps the caption set
+            ' in the designer.
+            M.CmbBtyp.SelectedIndex = 0
+            M.Show()
+        ElseIf e.ClickedItem.Name = "Sub_Category" Then
+            Dim M As New ProductSubCat
+            M.MdiParent = Me
+            M.Show()
+        ElseIf e.ClickedItem.Name = "Branch_Transfer" Then
+            Dim M As New Billing
+            M.MdiParent = Me
+            ' Index 1 is set before the caption. Any caption the combo's change event writes is
+            ' then replaced by "BRANCH TRANSFER".
+            M.CmbBtyp.SelectedIndex = 1
+            M.LblCaption.Text = "BRANCH TRANSFER"
+            M.Show()
+        ElseIf e.ClickedItem.Name = "DC" Then
+            Dim M As New Billing
+            M.MdiParent = Me
+            ' Same order as the branch transfer case, with index 2 and caption "DC".
+            M.CmbBtyp.SelectedIndex = 2
+            M.LblCaption.Text = "DC"
+            M.Show()
+        ElseIf e.ClickedItem.Name = "Branch_Request" Then
+            Dim M As New DownloadOrder
+            M.MdiParent = Me
+            M.Show()
+        ElseIf e.ClickedItem.Name = "Transfer_Bill_Copy" Then
+            Dim M As New Tfrcopy
+            M.MdiParent = Me
+            M.Show()
+        ElseIf e.ClickedItem.Name = "Transfer_Bill_Cancel" Then
+            Dim M As New Tfrcancel
+            M.MdiParent = Me
+            M.Show()
+        ElseIf e.ClickedItem.Name = "Transfer_Bill" Then
+            Dim M As New TFRBilling
+            M.MdiParent = Me
+            M.Show()
+        ElseIf e.ClickedItem.Name = "GRN_Entry" Then
+            Dim M As New Purchase
+            M.MdiParent = Me
+            M.Show()
+        ElseIf e.ClickedItem.Name = "Sales_Man_Details" Then
+            Dim M As New SalesManMaster
+            M.MdiParent = Me
+            M.Show()
+        ElseIf e.ClickedItem.Name = "Tax_Details" Then
+            Dim M As New PtaxMaster
+            M.MdiParent = Me
+            M.Show()
+        ElseIf e.ClickedItem.Name = "Sub_Groups" Then
+            Dim M As New ProductGroupSubMaster
+            M.MdiParent = Me
+            M.Show()
+        ElseIf e.ClickedItem.Name = "Product_Groups" Then
+            Dim M As New ProductGroupMaster
+            M.MdiParent = Me
+            M.Show()
+        ElseIf e.ClickedItem.Name = "Company_Master" Then
+            Dim M As New CompanyMaster
+            M.MdiParent = Me
+            M.Show()
+        ElseIf e.ClickedItem.Name = "Product_Master" Then
+            Dim M As New ProctMaster
+            M.MdiParent = Me
+            M.Show()
+        Else
+
+        End If
+    End Sub
+
+    ' from MainFormOLD.4.vb: DeptwiseSales, ExpList, GPProdNew, ProductlistNew, PurchaseRegNew, SalesRetRegisterNew
+    ''' <summary>
+    ''' Inventory report windows also open a new instance on each click, with no loaded check.
+    ''' </summary>
+    Private Sub InventoryReports_DropDownItemClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs) Handles InventoryReports.DropDownItemClicked
+        If e.ClickedItem.Name = "Expiry_List" Then
+            Dim M As New ExpList
+            M.MdiParent = Me
+            M.Show()
+        ElseIf e.ClickedItem.Name = "Dept_Wise_Sales" Then
+            Dim M As New DeptwiseSales
+            M.MdiParent = Me
+            M.Show()
+        ElseIf e.ClickedItem.Name = "Sales_Return_Register" Then
+            Dim M As New SalesRetRegisterNew
+            M.MdiParent = Me
+            M.Show()
+        ElseIf e.ClickedItem.Name = "Purchase_Register" Then
+            Dim M As New PurchaseRegNew
+            M.MdiParent = Me
+            M.Show()
+        ElseIf e.ClickedItem.Name = "Productwise_GP" Then
+            Dim M As New GPProdNew
+            M.MdiParent = Me
+            M.Show()
+        ElseIf e.ClickedItem.Name = "Cancelled_Bills" Then
+            ' The Cancelled_Bills item opens OLDCancelledReport.
+            Dim M As New OLDCancelledReport
+            M.MdiParent = Me
+            M.Show()
+        ElseIf e.ClickedItem.Name = "Datewise_GP" Then
+            Dim M As New GpDate
+            M.MdiParent = Me
+            M.Show()
+        ElseIf e.ClickedItem.Name = "Item_List" Then
+            Dim M As New ProductlistNew
+            M.MdiParent = Me
+            M.Show()
+        ElseIf e.ClickedItem.Name = "Stock_Statement" Then
+            Dim M As New StockStatementNEW
+            M.MdiParent = Me
+            M.Show()
+        Else
+
+        End If
+    End Sub
+
+    ' from MainFormOLD.4.vb: SalesRegisterNew
+    Private Sub Sales_Register_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Sales_Register.Click
+        Dim M As New SalesRegisterNew
+        M.MdiParent = Me
+        M.Show()
+    End Sub
+
+    ' from MainFormOLD.4.vb: Billcancel
+    Private Sub BillCancelToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BillCancelToolStripMenuItem.Click
+        Dim M As New Billcancel
+        M.MdiParent = Me
+        M.Show()
+    End Sub
+
+    ' from MainFormOLD.4.vb: Billcopy
+    Private Sub BillCopyToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BillCopyToolStripMenuItem.Click
+        Dim M As New Billcopy
+        M.MdiParent = Me
+        M.Show()
+    End Sub
+
+    ' from MainFormOLD.4.vb: Salesmanwise
+    Private Sub SalesSummaryToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalesSummaryToolStripMenuItem.Click
+        Dim M As New Salesmanwise
+        M.MdiParent = Me
+        M.Show()
+    End Sub
+
+    ' from MainFormOLD.4.vb: CombopackNew
+    Private Sub ComboPackEntryToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboPackEntryToolStripMenuItem.Click
+        Dim M As New CombopackNew
+        M.MdiParent = Me
+        M.Show()
+    End Sub
+
+    ' from MainFormOLD.4.vb: SalRegDet
+    Private Sub BillWiseSalesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BillWiseSalesToolStripMenuItem.Click
+        Dim M As New SalRegDet
+        M.MdiParent = Me
+        M.Show()
+    End Sub
+
+    ' from MainFormOLD.4.vb: DispatchMaster
+    ''' <summary>
+    ''' Delivery_Master and Delivery_Entry open separate forms, DispatchMaster and DispatchUpdater,
+    ''' one new instance per click.
+    ''' </summary>
+    Private Sub Delivery_Master_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Delivery_Master.Click
+        Dim M As New DispatchMaster
+        M.MdiParent = Me
+        M.Show()
+    End Sub
+
+    ' from MainFormOLD.5.vb: PurchaseRegBillwise
+    Private Sub Bill_Wise_Purchase_Click(sender As Object, e As EventArgs) Handles Bill_Wise_Purchase.Click
+        Dim New_Billwise_purchase As New PurchaseRegBillwise()
+        New_Billwise_purchase.MdiParent = Me
+        New_Billwise_purchase.Show()
+    End Sub
+
+    ' from MainFormOLD.5.vb: QTNRegNew
+    Private Sub Quotation_Register_Click(sender As Object, e As EventArgs) Handles Quotation_Register.Click
+        Dim Newquotationreg As New QTNRegNew
+        Newquotationreg.MdiParent = Me
+        Newquotationreg.Show()
+    End Sub
+
+    ' from MainFormOLD.5.vb: AdhocRegNew
+    Private Sub Adhoc_Pending_Register_Click(sender As Object, e As EventArgs) Handles Adhoc_Pending_Register.Click
+        Dim Nwadhoc As New AdhocRegNew
+        Nwadhoc.MdiParent = Me
+        Nwadhoc.Show()
+    End Sub
+
+    ' from MainFormOLD.5.vb: PackChange
+    Private Sub Pack_Change_Click(sender As Object, e As EventArgs) Handles Pack_Change.Click
+        Dim Newpackchangefrm As New PackChange
+        Newpackchangefrm.MdiParent = Me
+        Newpackchangefrm.Show()
+    End Sub
+
+    ' from MainFormOLD.5.vb: TfrRegisterNew
+    Private Sub Transfer_Register_Click(sender As Object, e As EventArgs) Handles Transfer_Register.Click
+        Dim Newtranregfrm As New TfrRegisterNew
+        Newtranregfrm.MdiParent = Me
+        Newtranregfrm.Show()
+    End Sub
+
+    ' from MainFormOLD.5.vb: Location
+    Private Sub Location_Master_Click(sender As Object, e As EventArgs) Handles Location_Master.Click
+        Dim newloc As New Location
+        newloc.MdiParent = Me
+        newloc.Show()
+    End Sub
+
+    ' from MainFormOLD.5.vb: Locissue
+    Private Sub Location_Issue_Click(sender As Object, e As EventArgs) Handles Location_Issue.Click
+        Dim newiss As New Locissue
+        newiss.MdiParent = Me
+        newiss.Show()
+    End Sub
+
+    ' from MainFormOLD.5.vb: Barcode
+    Private Sub Barcode_Print_Click(sender As Object, e As EventArgs) Handles Barcode_Print.Click
+        Dim new_barcode_print As New Barcode
+        new_barcode_print.MdiParent = Me
+        new_barcode_print.Show()
+    End Sub
+
+    ' from MainFormOLD.5.vb: MthSalesNew
+    Private Sub Month_Wise_Sales_Click(sender As Object, e As EventArgs) Handles Month_Wise_Sales.Click
+        Dim New_Month_Wise_Sales As New MthSalesNew
+        New_Month_Wise_Sales.MdiParent = Me
+        New_Month_Wise_Sales.Show()
+    End Sub
+
+    ' from MainFormOLD.5.vb: SDOUTNew
+    Private Sub Ledger_Outstanding_Click(sender As Object, e As EventArgs) Handles Ledger_Outstanding.Click
+        ' Ledger outstanding and age-wise outstanding open separate forms, SDOUTNew and AgeOutNew,
+        ' and share no state through this window.
+        Dim new_ledg_outst As New SDOUTNew()
+        new_ledg_outst.MdiParent = Me
+        new_ledg_outst.Show()
+    End Sub
+
+    ' from MainFormOLD.5.vb: JobStockStatement
+    Private Sub JobToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles JobToolStripMenuItem.Click
+        Dim job As New JobStockStatement
+        job.MdiParent = Me
+        job.Show()
+    End Sub
+
+    ' from MainFormOLD.5.vb: RTCont
+    Private Sub Rate_Contract_Click(sender As Object, e As EventArgs) Handles Rate_Contract.Click
+        Dim new_contfrm As New RTCont()
+        new_contfrm.MdiParent = Me
+        new_contfrm.Show()
+    End Sub
+
+    ' from MainFormOLD.5.vb: PDCSetting
+    Private Sub PDC_Setting_Click(sender As Object, e As EventArgs) Handles PDC_Setting.Click
+        Dim new_pdc_sett As New PDCSetting()
+        new_pdc_sett.MdiParent = Me
+        new_pdc_sett.Show()
+    End Sub
+
+    ' from MainFormOLD.5.vb: PDCIn
+    Private Sub PDC_In_Click(sender As Object, e As EventArgs) Handles PDC_In.Click
+        Dim new_pdc_in_frm As New PDCIn()
+        new_pdc_in_frm.MdiParent = Me
+        new_pdc_in_frm.Show()
+    End Sub
+
+    ' from MainFormOLD.5.vb: PDCInreg
+    Private Sub PDC_IN_Register_Click(sender As Object, e As EventArgs) Handles PDC_IN_Register.Click
+        Dim new_pdc_in_reg_frm As New PDCInreg()
+        new_pdc_in_reg_frm.MdiParent = Me
+        new_pdc_in_reg_frm.Show()
+    End Sub
+
+    ' from MainFormOLD.5.vb: PDCReal
+    ''' <summary>
+    ''' This method is wired to PDC_Realisation even though its name suggests a different menu item.
+    ''' </summary>
+    Private Sub PDCRealisationToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PDC_Realisation.Click
+        Dim new_pdc_real_frm As New PDCReal()
+        new_pdc_real_frm.MdiParent = Me
+        new_pdc_real_frm.Show()
+    End Sub
+
+    ' from MainFormOLD.5.vb: GPCUS
+    Private Sub Customer_Wise_GP_Click(sender As Object, e As EventArgs) Handles Customer_Wise_GP.Click
+        Dim new_gp_cus_frm As New GPCUS()
+        new_gp_cus_frm.MdiParent = Me
+        new_gp_cus_frm.Show()
+    End Sub
+
+    ' from MainFormOLD.5.vb: DashBoardFrm
+    Private Sub DashBoardToolStripMenuItem_Click(sender As Object, e As EventArgs)
+        Dim new_dash_frm As New DashBoardFrm()
+        new_dash_frm.MdiParent = Me
+        new_dash_frm.Show()
+    End Sub
+
+    ' from MainFormOLD.5.vb: Supmas
+    Private Sub SupplierMasterToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SupplierMasterToolStripMenuItem.Click
+        Dim new_sup_mas_frm As New Supmas()
+        new_sup_mas_frm.MdiParent = Me
+        new_sup_mas_frm.Show()
+    End Sub
+
+    ' from MainFormOLD.5.vb: Cusmas
+    Private Sub CustomerMasterToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CustomerMasterToolStripMenuItem.Click
+        Dim new_cus_mas_frm As New Cusmas()
+        new_cus_mas_frm.MdiParent = Me
+        new_cus_mas_frm.Show()
+    End Sub
+
+    ' from MainFormOLD.5.vb: Passbook
+    ''' <summary>
+    ''' The Passbook field and the Passbook form share a name. The field is the menu item that
+    ''' raises this event, and the instance built inside is a separate window.
+    ''' </summary>
+    Private Sub Passbook_Click(sender As Object, e As EventArgs) Handles Passbook.Click
+        Dim n As New Passbook()
+        n.MdiParent = Me
+        n.Show()
+    End Sub
+
+    ' from MainFormOLD.5.vb: DashBoardFrm
+    ''' <summary>
+    ''' This opens DashBoardFrm, the same form DashBoardToolStripMenuItem_Click builds. The two
+    ''' differ only in which menu item triggers them.
+    ''' </summary>
+    Private Sub IncomeExpenditureProfitToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles IncomeExpenditureProfitToolStripMenuItem.Click
+        Dim n As New DashBoardFrm()
+        n.MdiParent = Me
+        n.Show()
+    End Sub
+
+    ' from MainFormOLD.5.vb: BranchwiseStock
+    ''' <summary>
+    ''' Branch-wise stock and the stock ledger open independently. No data is passed from the menu,
+    ''' so each form must gather its own filters.
+    ''' </summary>
+    Private Sub Brstock_Click(sender As Object, e As EventArgs) Handles Brstock.Click
+        Dim n As New BranchwiseStock()
+        n.MdiParent = Me
+        n.Show()
+    End Sub
+
+    ' from MainFormOLD.5.vb: StockLedger
+    Private Sub StkLed_Click(sender As Object, e As EventArgs) Handles StkLed.Click
+        Dim n As New StockLedger()
+        n.MdiParent = Me
+        n.Show()
+    End Sub
+
+    ' from MainFormOLD.5.vb: Combolist
+    Private Sub ComboList_Click(sender As Object, e As EventArgs) Handles ComboList.Click
+        Dim n As New Combolist()
+        n.MdiParent = Me
+        n.Show()
+    End Sub
+
+    ' from MainFormOLD.5.vb: ComboLedger
+    Private Sub Comboledger_Click(sender As Object, e As EventArgs) Handles Comboledger.Click
+        Dim n As New ComboLedger()
+        n.MdiParent = Me
+        n.Show()
+    End Sub
+
+    ' from MainFormOLD.5.vb: QuoteStatus
+    Private Sub QuotStatus_Click(sender As Object, e As EventArgs) Handles QuotStatus.Click
+        Dim n As New QuoteStatus()
+        n.MdiParent = Me
+        n.Show()
+    End Sub
+
+    ' from MainFormOLD.5.vb: Sublist
+    Private Sub SubList_Click(sender As Object, e As EventArgs) Handles SubList.Click
+        Dim n As New Sublist()
+        n.MdiParent = Me
+        n.Show()
+    End Sub
+
+    ' from MainFormOLD.5.vb: DcRegister
+    Private Sub dcreg_Click(sender As Object, e As EventArgs) Handles dcreg.Click
+        Dim n As New DcRegister()
+        n.MdiParent = Me
+        n.Show()
+    End Sub
+
+    ' from MainFormOLD.5.vb: ProCusMthSales
+    Private Sub Productwise_Customerwise_Monthwise_Sales_Click(sender As Object, e As EventArgs) Handles Productwise_Customerwise_Monthwise_Sales.Click
+        Dim n As New ProCusMthSales()
+        n.MdiParent = Me
+        n.Show()
+    End Sub
+
+    ' from MainFormOLD.5.vb: QuotDetReg
+    Private Sub Quotation_Register_Detailed_Click(sender As Object, e As EventArgs) Handles Quotation_Register_Detailed.Click
+        Dim n As New QuotDetReg()
+        n.MdiParent = Me
+        n.Show()
+    End Sub
+
+    ' from MainFormOLD.5.vb: DCRegDet
+    Private Sub DC_Register_Detailed_Click(sender As Object, e As EventArgs) Handles DC_Register_Detailed.Click
+        Dim n As New DCRegDet()
+        n.MdiParent = Me
+        n.Show()
+    End Sub
+
+    ' from MainFormOLD.5.vb: TfrRegDet
+    Private Sub Transfer_Register_Detailed_Click(sender As Object, e As EventArgs) Handles Transfer_Register_Detailed.Click
+        Dim n As New TfrRegDet()
+        n.MdiParent = Me
+        n.Show()
+    End Sub
+
+    ' from MainFormOLD.5.vb: StockEntry
+    ''' <summary>
+    ''' The PDT conversion entry opens StockEntry. The form name does not follow the menu name, so
+    ''' search by the Handles clause when tracing it.
+    ''' </summary>
+    Private Sub PDT_Conversion_Click(sender As Object, e As EventArgs) Handles PDT_Conversion.Click
+        Dim n As New StockEntry()
+        n.MdiParent = Me
+        n.Show()
+    End Sub
+
+    ' from MainFormOLD.5.vb: Minus
+    Private Sub Minus_Adjustment_Click(sender As Object, e As EventArgs) Handles Minus_Adjustment.Click
+        Dim n As New Minus()
+        n.MdiParent = Me
+        n.Show()
+    End Sub
+
+    ' from MainFormOLD.5.vb: UPDStocklist
+    Private Sub Updated_PDT_Stock_Report_Click(sender As Object, e As EventArgs) Handles Updated_PDT_Stock_Report.Click
+        Dim n As New UPDStocklist()
+        n.MdiParent = Me
+        n.Show()
+    End Sub
+
+    ' from MainFormOLD.5.vb: ProductlistNew
+    ''' <summary>
+    ''' This is the handler for Item_List. The Click1 suffix only keeps its name distinct from the
+    ''' Master_List handler above.
+    ''' </summary>
+    Private Sub Item_List_Click1(sender As Object, e As EventArgs) Handles Item_List.Click
+        Dim n As New ProductlistNew()
+        n.MdiParent = Me
+        n.Show()
+    End Sub
+
+    ' from MainFormOLD.5.vb: ComGrpSgrplist
+    Private Sub Company_List_Click(sender As Object, e As EventArgs) Handles Company_List.Click
+        Dim n As New ComGrpSgrplist()
+        n.MdiParent = Me
+        n.Show()
+    End Sub
+
+End Class
+End Namespace

@@ -1,0 +1,918 @@
+' The menu handlers below open screens that aren't written yet: no class of the name they create
+' exists in the program. They were moved here from the other Mainform pieces, lines unchanged; this
+' piece stays out of the build (a Compile Remove line in App.vbproj) until those screens exist.
+Namespace allaNia
+Partial Public Class Mainform
+    Inherits System.Windows.Forms.Form
+
+    ' from Mainform.2.vb: SalesRegisterNew
+    Private Sub ToolBarToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Dim Lobj As New SalesRegisterNew
+        Lobj.MdiParent = Me
+        Lobj.Show()
+        Lobj.Focus()
+    End Sub
+
+    ' from Mainform.2.vb: Salesmanwise
+    Private Sub StatusBarToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Dim Lobj As New Salesmanwise
+        Lobj.MdiParent = Me
+        Lobj.Show()
+
+    End Sub
+
+    ' from Mainform.2.vb: ProfitCentre
+    Private Sub SaveToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Profit_Centre.Click
+        Dim Lobj As New ProfitCentre
+        Lobj.MdiParent = Me
+        Lobj.Show()
+    End Sub
+
+    ' from Mainform.2.vb: CurrencyMas
+    Private Sub PrintSetupToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Currency_Master.Click
+
+
+        Dim Lobj As New CurrencyMas
+        Lobj.MdiParent = Me
+        Lobj.Show()
+
+    End Sub
+
+    ' from Mainform.2.vb: NarrationMaster
+    Private Sub PrintPreviewToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Narration_Master.Click
+
+        Dim Lobj As New NarrationMaster
+        Lobj.MdiParent = Me
+        Lobj.Show()
+    End Sub
+
+    ' from Mainform.2.vb: PurchaseRegNew
+    Private Sub PurchaseRegisterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+
+        Dim Lobj As New PurchaseRegNew
+        Lobj.MdiParent = Me
+        Lobj.Show()
+
+    End Sub
+
+    ' from Mainform.4.vb: Aclist
+    ''' <summary>
+    ''' Runs for Aclist clicks. After New, Aclist names the form type and not the menu field of the
+    ''' same name, so renaming either one needs care.
+    ''' </summary>
+    Private Sub SalesReports_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Aclist.Click
+        Dim frm As New Aclist
+        ' Setting MdiParent before Show places the child inside this window. That requires
+        ' Mainform to be an MDI container, otherwise the assignment throws ArgumentException.
+        frm.MdiParent = Me
+        frm.Show()
+    End Sub
+
+    ' from Mainform.4.vb: gpbill
+    Private Sub BillwiseGPToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        ' gpbill differs from GpBil, which the BillWiseGP menu opens, by more than case, so they
+        ' are two different types.
+        Dim form As gpbill
+        form = New gpbill
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    ' from Mainform.4.vb: ClosingVoucher
+    Private Sub ExpiryUpdationToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Closing_Stoc_Entry.Click
+        ' Runs for Closing_Stoc_Entry clicks through its Handles clause. When isOpened reports the
+        ' form as open, the empty branch leaves that window as it is and creates no second one.
+        If isOpened(ClosingVoucher) Then
+
+        Else
+            Dim form As New ClosingVoucher
+            form.MdiParent = Me
+            form.Show()
+        End If
+    End Sub
+
+    ' from Mainform.4.vb: ChangePswd
+    Private Sub ChangePasswordToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChangePasswordToolStripMenuItem.Click
+        ' The local variable shares the form's type name and refers to the new instance only
+        ' within this method.
+        Dim ChangePswd As New ChangePswd
+        ChangePswd.MdiParent = Me
+        ChangePswd.Show()
+    End Sub
+
+    ' from Mainform.4.vb: PDCSetting
+    Private Sub PurchaseDownload_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Pdcset.Click
+        ' Runs for Pdcset clicks and opens the PDC settings window.
+        Dim PDCSetting As New PDCSetting
+        PDCSetting.MdiParent = Me
+        PDCSetting.Show()
+    End Sub
+
+    ' from Mainform.4.vb: Billsale
+    Private Sub BillwiseSales_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        ' Opens Billsale, a different type from SalRegDet, which the bill-wise sales menu item
+        ' opens.
+        Dim billsale As New Billsale
+        billsale.MdiParent = Me
+        billsale.Show()
+    End Sub
+
+    ' from Mainform.4.vb: PDCIn
+    Private Sub UpdateMaster_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PDCIN.Click
+        ' Runs for PDCIN clicks. A new PDCIn window opens on every click.
+        Dim save As New PDCIn
+        save.MdiParent = Me
+        save.Show()
+    End Sub
+
+    ' from Mainform.4.vb: ChequeReal
+    Private Sub Re_Ordering_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cheque_clearing_entry.Click
+        ' Runs for Cheque_clearing_entry clicks. An already open ChequeReal window is left as it
+        ' is, and a new one is created only otherwise.
+        If isOpened(ChequeReal) Then
+
+        Else
+            Dim form As New ChequeReal
+            form.MdiParent = Me
+            form.Show()
+        End If
+    End Sub
+
+    ' from Mainform.4.vb: AdhocRegNew
+    Private Sub Adhoc_Register_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        ' AdhocRegNew is also opened by the AdhocPendingRegister menu item.
+        Dim product As New AdhocRegNew
+        product.MdiParent = Me
+        product.Show()
+    End Sub
+
+    ' from Mainform.4.vb: SalesmanwiseDetails
+    Private Sub SalesmanwiseDetailsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        ' Opens the same form type as the SalesManWiseSales menu, and each call creates its own
+        ' window.
+        Dim form As New SalesmanwiseDetails
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    ' from Mainform.4.vb: purchaseregbillwise
+    Private Sub ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        ' purchaseregbillwise is the same type as PurchaseRegBillwise, which the BillWisePurhase
+        ' menu also opens.
+        Dim form As New purchaseregbillwise
+        form.MdiParent = Me
+        form.Show()
+
+    End Sub
+
+    ' from Mainform.4.vb: TBNew
+    Private Sub Trialbalance_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Trialbalance.Click
+        Dim form As New TBNew
+
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    ' from Mainform.4.vb: PNLNew
+    Private Sub Pnl_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Pnl.Click
+        Dim form As New PNLNew
+
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    ' from Mainform.4.vb: BsheetNew
+    Private Sub Balancesheet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Balancesheet.Click
+        Dim form As New BsheetNew
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    ' from Mainform.4.vb: SDOUTNew
+    Private Sub LedgerOutstandingToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LedgerOutstandingToolStripMenuItem.Click
+        Dim form As New SDOUTNew
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    ' from Mainform.4.vb: Passbook
+    Private Sub BankPassBookToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BankPassBookToolStripMenuItem.Click
+        Dim form As New Passbook
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    ' from Mainform.4.vb: BRSNew
+    Private Sub BankReconciliationReportToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BankReconciliationReportToolStripMenuItem.Click
+        Dim form As New BRSNew
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    ' from Mainform.4.vb: CashFlowNew
+    Private Sub CashFlowToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CashFlowToolStripMenuItem.Click
+        Dim form As New CashFlowNew
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    ' from Mainform.4.vb: Fundflow
+    Private Sub FundFlowToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FundFlowToolStripMenuItem.Click
+        Dim form As New Fundflow
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    ' from Mainform.4.vb: TrnListNew
+    Private Sub TransactionListToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TransactionListToolStripMenuItem.Click
+        Dim form As New TrnListNew
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    ' from Mainform.4.vb: IntcalNew
+    Private Sub InterestCalculationToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InterestCalculationToolStripMenuItem.Click
+        Dim form As New IntcalNew
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    ' from Mainform.4.vb: Extract
+    Private Sub accextract_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles accextract.Click
+        Dim form As New Extract
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    ' from Mainform.4.vb: PDCInreg
+    Private Sub PDCINRegisterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PDCINRegisterToolStripMenuItem.Click
+        Dim form As New PDCInreg
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    ' from Mainform.4.vb: PDCReal
+    Private Sub PDCRealisationToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PDCRealisationToolStripMenuItem.Click
+        Dim form As New PDCReal
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    ' from Mainform.4.vb: SalesManMaster
+    Private Sub SalesmanMasterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalesmanMasterToolStripMenuItem.Click
+        Dim form As New SalesManMaster
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    ' from Mainform.4.vb: ProductGroupMaster
+    Private Sub GroupMasterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GroupMasterToolStripMenuItem.Click
+        Dim form As New ProductGroupMaster
+        form.MdiParent = Me
+        form.Show()
+
+    End Sub
+
+    ' from Mainform.4.vb: ProductGroupSubMaster
+    Private Sub SubGroupMasterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SubGroupMasterToolStripMenuItem.Click
+        Dim form As New ProductGroupSubMaster
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    ' from Mainform.4.vb: CompanyMaster
+    Private Sub CompanyMasterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CompanyMasterToolStripMenuItem.Click
+        Dim form As New CompanyMaster
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    ' from Mainform.4.vb: Cusmas
+    Private Sub CustomerMasterToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CustomerMasterToolStripMenuItem.Click
+        Dim form As New Cusmas
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    ' from Mainform.4.vb: Supmas
+    Private Sub SupplierMasterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SupplierMasterToolStripMenuItem.Click
+        Dim form As New Supmas
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    ' from Mainform.4.vb: Billcopy
+    Private Sub BillCopyToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BillCopyToolStripMenuItem.Click
+        Dim form As New Billcopy
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    ' from Mainform.4.vb: Billcancel
+    Private Sub BillCancelToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BillCancelToolStripMenuItem.Click
+        Dim form As New Billcancel
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    ' from Mainform.4.vb: Tfrcopy
+    Private Sub TransferCopyToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TransferCopyToolStripMenuItem.Click
+        Dim form As New Tfrcopy
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    ' from Mainform.4.vb: Tfrcancel
+    Private Sub TransferCancelToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TransferCancelToolStripMenuItem.Click
+        Dim form As New Tfrcancel
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    ' from Mainform.4.vb: ProductlistNew
+    Private Sub ItemListToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ItemListToolStripMenuItem.Click
+        Dim form As New ProductlistNew
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    ' from Mainform.4.vb: ComGrpSgrplist
+    Private Sub CompanyGroupSubGroupListToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CompanyGroupSubGroupListToolStripMenuItem.Click
+        Dim form As New ComGrpSgrplist
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    ' from Mainform.4.vb: Combolist
+    Private Sub ComboListToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboListToolStripMenuItem.Click
+        Dim form As New Combolist
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    ' from Mainform.4.vb: Sublist
+    Private Sub SubstituteListToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SubstituteListToolStripMenuItem.Click
+        Dim form As New Sublist
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    ' from Mainform.4.vb: SalesRegisterNew
+    Private Sub SalesRegisterToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalesRegisterToolStripMenuItem1.Click
+        ' Distinct from SalesRegisterToolStripMenuItem, which opens AcSalesRegNew.
+        Dim form As New SalesRegisterNew
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    ' from Mainform.4.vb: SalRegDet
+    Private Sub BillwiseSalesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BillwiseSalesToolStripMenuItem.Click
+        ' Bill-wise sales opens SalRegDet.
+        Dim form As New SalRegDet
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    ' from Mainform.4.vb: SalesRetRegisterNew
+    Private Sub SalesReturnRegisterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalesReturnRegisterToolStripMenuItem.Click
+        ' Separate from the accounts sales return register, which opens AcSalesRetRegNew.
+        Dim form As New SalesRetRegisterNew
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    ' from Mainform.4.vb: SRetRegDet
+    Private Sub SalesReturnDetailedRegisterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalesReturnDetailedRegisterToolStripMenuItem.Click
+        Dim form As New SRetRegDet
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    ' from Mainform.4.vb: deptwisesales
+    Private Sub DeptWiseSalesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeptWiseSalesToolStripMenuItem.Click
+        ' The variable here is named forms. It holds only this new instance.
+        Dim forms As New deptwisesales
+        forms.MdiParent = Me
+        forms.Show()
+    End Sub
+
+    ' from Mainform.4.vb: DcRegister
+    Private Sub DCRegisterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DCRegisterToolStripMenuItem.Click
+        Dim form As New DcRegister
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    ' from Mainform.4.vb: DCRegDet
+    Private Sub DCRegisterDetailedToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DCRegisterDetailedToolStripMenuItem.Click
+        Dim form As New DCRegDet
+        form.MdiParent = Me
+        form.Show()
+
+    End Sub
+
+    ' from Mainform.4.vb: salesmanwise
+    Private Sub SalesSummaryToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalesSummaryToolStripMenuItem.Click
+        ' The sales summary menu opens salesmanwise. SalesManWiseSales opens SalesmanwiseDetails.
+        Dim form As New salesmanwise
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    ' from Mainform.4.vb: SalesmanwiseDetails
+    Private Sub SalesManWiseSalesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalesManWiseSalesToolStripMenuItem.Click
+        ' Also opened from SalesmanwiseDetailsToolStripMenuItem_Click. Each click adds another
+        ' window.
+        Dim form As New SalesmanwiseDetails
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    ' from Mainform.4.vb: QTNRegNew
+    Private Sub QuotationRegisterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles QuotationRegisterToolStripMenuItem.Click
+        Dim form As New QTNRegNew
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    ' from Mainform.4.vb: QuoteStatus
+    Private Sub QuotationStatusToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles QuotationStatusToolStripMenuItem.Click
+        Dim form As New QuoteStatus
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    ' from Mainform.4.vb: QuotDetReg
+    Private Sub ToolStripMenuquotdetreg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuquotdetreg.Click
+        Dim form As New QuotDetReg
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    ' from Mainform.4.vb: TfrRegisterNew
+    Private Sub TransferRegisterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TransferRegisterToolStripMenuItem.Click
+        Dim form As New TfrRegisterNew
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    ' from Mainform.4.vb: TfrRegDet
+    ''' <summary>
+    ''' Like Aclist, TfrRegDet names both the menu field and the form type created here.
+    ''' </summary>
+    Private Sub TfrRegDet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TfrRegDet.Click
+        Dim form As New TfrRegDet
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    ' from Mainform.4.vb: MthSalesNew
+    Private Sub ToolStripMthsale_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMthsale.Click
+        Dim form As New MthSalesNew
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    ' from Mainform.4.vb: ProCusMthSales
+    Private Sub ProductwiseCustomerwiseMonthwisesales_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProductwiseCustomerwiseMonthwisesales.Click
+        Dim form As New ProCusMthSales
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    ' from Mainform.4.vb: PurchaseRegNew
+    Private Sub PurchaseRegisterToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PurchaseRegisterToolStripMenuItem.Click
+        ' The purchase register in the purchase menu opens PurchaseRegNew. The accounts purchase
+        ' register opens AcPurRegNew.
+        Dim form As New PurchaseRegNew
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    ' from Mainform.4.vb: AdhocRegNew
+    Private Sub AdhocPendingRegisterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AdhocPendingRegisterToolStripMenuItem.Click
+        Dim form As New AdhocRegNew
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    ' from Mainform.4.vb: PurchaseRegBillwise
+    Private Sub BillWisePurhaseToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BillWisePurhaseToolStripMenuItem.Click
+        Dim form As New PurchaseRegBillwise
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    ' from Mainform.4.vb: StockLedger
+    Private Sub StockLedgerToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StockLedgerToolStripMenuItem.Click
+        Dim form As New StockLedger
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    ' from Mainform.4.vb: ComboLedger
+    Private Sub ComboLedgerToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboLedgerToolStripMenuItem.Click
+        Dim form As New ComboLedger
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    ' from Mainform.4.vb: BranchwiseStock
+    Private Sub BranchWiseStockToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BranchWiseStockToolStripMenuItem.Click
+        Dim form As New BranchwiseStock
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    ' from Mainform.4.vb: ExpList
+    Private Sub ExpiryListToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExpiryListToolStripMenuItem.Click
+        Dim form As New ExpList
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    ' from Mainform.4.vb: UPDStocklist
+    Private Sub UpdatedPDTStockReportToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UpdatedPDTStockReportToolStripMenuItem.Click
+        Dim form As New UPDStocklist
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    ' from Mainform.4.vb: GPProdNew
+    Private Sub ProductWiseGPToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProductWiseGPToolStripMenuItem.Click
+        ' Product-wise GP opens GPProdNew.
+        Dim form As New GPProdNew
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    ' from Mainform.4.vb: GPCUS
+    Private Sub CustomerWiseGPToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CustomerWiseGPToolStripMenuItem.Click
+        ' Customer-wise GP opens GPCUS.
+        Dim frm As New GPCUS
+        frm.MdiParent = Me
+        frm.Show()
+    End Sub
+
+    ' from Mainform.4.vb: DispatchMaster
+    Private Sub DeliveryMasterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeliveryMasterToolStripMenuItem.Click
+        ' Delivery master is handled by DispatchMaster.
+        Dim frm As New DispatchMaster
+        frm.MdiParent = Me
+        frm.Show()
+    End Sub
+
+    ' from Mainform.4.vb: Location
+    Private Sub LocationMasterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LocationMasterToolStripMenuItem.Click
+        Dim form As New Location
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    ' from Mainform.4.vb: Locissue
+    Private Sub LocationIssueToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LocationIssueToolStripMenuItem.Click
+        ' The location issue menu opens Locissue.
+        Dim form As New Locissue
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    ' from Mainform.5.vb: Barcode
+    Private Sub BarcodePrintToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BarcodePrintToolStripMenuItem.Click
+        Dim bc As New Barcode
+        bc.MdiParent = Me
+        bc.Show()
+    End Sub
+
+    ' from Mainform.5.vb: StockEntry
+    Private Sub PDTConversionToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PDTConversionToolStripMenuItem.Click
+        Dim frm As New StockEntry
+        frm.MdiParent = Me
+        frm.Show()
+    End Sub
+
+    ' from Mainform.5.vb: CombopackNew
+    Private Sub ComboPackEntryToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboPackEntryToolStripMenuItem.Click
+        Dim ds As New CombopackNew
+        ds.MdiParent = Me
+        ds.Show()
+    End Sub
+
+    ' from Mainform.5.vb: RTCont
+    Private Sub RateContractToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RateContractToolStripMenuItem.Click
+        Dim ds As New RTCont
+        ds.MdiParent = Me
+        ds.Show()
+    End Sub
+
+    ' from Mainform.5.vb: PackChange
+    Private Sub PackChangeToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PackChangeToolStripMenuItem.Click
+        Dim P As New PackChange
+        P.MdiParent = Me
+        P.Show()
+    End Sub
+
+    ' from Mainform.5.vb: Minus
+    Private Sub MinusAdjustmentToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MinusAdjustmentToolStripMenuItem.Click
+        Dim m As New Minus
+        m.MdiParent = Me
+        m.Show()
+    End Sub
+
+    ' from Mainform.5.vb: JobStockStatement
+    Private Sub JobStockStatementToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles JobStockStatementToolStripMenuItem.Click
+        Dim j As New JobStockStatement
+        j.MdiParent = Me
+        j.Show()
+    End Sub
+
+    ' from Mainform.5.vb: DashBoardFrm
+    Private Sub IncomeExpprofit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles IncomeExpprofit.Click
+        Dim frmDashBoardFrm As DashBoardFrm = New DashBoardFrm()
+        frmDashBoardFrm.MdiParent = Me
+        frmDashBoardFrm.Show()
+    End Sub
+
+    ' from Mainform.5.vb: QuotDetReg
+    Private Sub QtnDetReg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles QtnDetReg.Click
+        Dim q As New QuotDetReg
+
+        q.MdiParent = Me
+        q.Show()
+    End Sub
+
+    ' from Mainform.5.vb: TypewiseSales
+    Private Sub TypewiseSalesReg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TypewiseSalesReg.Click
+        Dim X1 As New TypewiseSales
+        X1.MdiParent = Me
+        X1.Show()
+    End Sub
+
+    ' from Mainform.5.vb: Tracking
+    Private Sub PurchaseApprovalToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PurchaseApprovalToolStripMenuItem.Click
+        Dim frm As New Tracking
+        frm.MdiParent = Me
+        frm.Show()
+    End Sub
+
+    ' from Mainform.5.vb: BunitMas
+    Private Sub BusinessUnitToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BusinessUnitToolStripMenuItem.Click
+        Dim frm As New BunitMas
+        frm.MdiParent = Me
+        frm.Show()
+    End Sub
+
+    ' from Mainform.5.vb: BRPNL
+    Private Sub MPnl_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MPnl.Click
+        Dim Mtyu As New BRPNL
+        Mtyu.MdiParent = Me
+        Mtyu.Show()
+    End Sub
+
+    ' from Mainform.5.vb: StockMovement
+    Private Sub StockMovementToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StockMovementToolStripMenuItem.Click
+        Dim x As New StockMovement
+        x.MdiParent = Me
+        x.Show()
+    End Sub
+
+    ' from Mainform.5.vb: UnUpdReg
+    Private Sub PendingTransferToUpdateToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PendingTransferToUpdateToolStripMenuItem.Click
+        Dim f As New UnUpdReg
+        f.MdiParent = Me
+        f.Show()
+    End Sub
+
+    ' from Mainform.5.vb: SalesFlash
+    Private Sub SalesFlashToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalesFlashToolStripMenuItem.Click
+        Dim x As New SalesFlash
+        x.MdiParent = Me
+        x.Show()
+    End Sub
+
+    ' from Mainform.5.vb: StkAdjListNew
+    Private Sub StockAdjustmentReportToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StockAdjustmentReportToolStripMenuItem.Click
+        Dim ds As New StkAdjListNew
+        ds.MdiParent = Me
+        ds.Show()
+    End Sub
+
+    ' from Mainform.5.vb: BatchstockNew
+    Private Sub BatchwiseStockStatementToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BatchwiseStockStatementToolStripMenuItem.Click
+        Dim ds As New BatchstockNew
+        ds.MdiParent = Me
+        ds.Show()
+    End Sub
+
+    ' from Mainform.5.vb: BranchwiseStock
+    Private Sub BranchWiseStockToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BranchWiseStockToolStripMenuItem1.Click
+        Dim ds As New BranchwiseStock
+        ds.MdiParent = Me
+        ds.Show()
+    End Sub
+
+    ' from Mainform.5.vb: ColSta
+    Private Sub CollectionStatementToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CollectionStatementToolStripMenuItem.Click
+        Dim Ad As New ColSta
+        Ad.MdiParent = Me
+        Ad.Show()
+    End Sub
+
+    ' from Mainform.5.vb: BrLedBalance
+    Private Sub BrwiseLedBal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BrwiseLedBal.Click
+        Dim F As New BrLedBalance
+        F.MdiParent = Me
+        F.Show()
+    End Sub
+
+    ' from Mainform.5.vb: PendPuOrd
+    Private Sub PendingPurchaseOrderToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PendingPurchaseOrderToolStripMenuItem.Click
+        Dim p As New PendPuOrd
+        p.MdiParent = Me
+        p.Show()
+    End Sub
+
+    ' from Mainform.5.vb: LPODeletion
+    Private Sub PendingOrderDeletionToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PendingOrderDeletionToolStripMenuItem.Click
+        Dim l As New LPODeletion
+        l.MdiParent = Me
+        l.Show()
+    End Sub
+
+    ' from Mainform.5.vb: GRNCancel
+    Private Sub GrnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GrnCancel.Click
+        Dim GRC As New GRNCancel
+        GRC.MdiParent = Me
+        GRC.Show()
+    End Sub
+
+    ' from Mainform.5.vb: DailyTrn
+    Private Sub DailyTrn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DailyTrn.Click
+        Dim postform As New DailyTrn
+        postform.MdiParent = Me
+        postform.Show()
+    End Sub
+
+    ' from Mainform.5.vb: ImportPuReg
+    Private Sub PurchaseRegisterImportToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PurchaseRegisterImportToolStripMenuItem.Click
+        Dim p As New ImportPuReg
+        p.MdiParent = Me
+        p.Show()
+    End Sub
+
+    ' from Mainform.5.vb: VoucherInit
+    Private Sub DocumentNoInitilizationToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DocumentNoInitilizationToolStripMenuItem.Click
+        Dim p As New VoucherInit
+        p.MdiParent = Me
+        p.Show()
+    End Sub
+
+    ' from Mainform.5.vb: SalesOrderRegister
+    Private Sub salesordrpt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles salesordrpt.Click
+        Dim s As New SalesOrderRegister
+        s.MdiParent = Me
+        s.Show()
+    End Sub
+
+    ' from Mainform.5.vb: IndentReport
+    Private Sub IndentReportToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles IndentReportToolStripMenuItem.Click
+        Dim s As New IndentReport
+        s.MdiParent = Me
+        s.Show()
+    End Sub
+
+    ' from Mainform.5.vb: IndentDeletion
+    Private Sub IndentDel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles IndentDel.Click
+        Dim s As New IndentDeletion
+        s.MdiParent = Me
+        s.Show()
+    End Sub
+
+    ' from Mainform.5.vb: GlobalStock
+    Private Sub FirmwiseStock_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FirmwiseStock.Click
+        Dim frmGS As New GlobalStock
+        frmGS.MdiParent = Me
+        frmGS.Show()
+    End Sub
+
+    ' from Mainform.5.vb: PoAnalysis
+    Private Sub ConsolidatedPOToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ConsolidatedPOToolStripMenuItem.Click
+        Dim frm1 As PoAnalysis = New PoAnalysis()
+        frm1.MdiParent = Me
+        frm1.Show()
+    End Sub
+
+    ' from Mainform.5.vb: Macid
+    Private Sub MacidSettingToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MacidSettingToolStripMenuItem.Click
+        Dim frm1 As New Macid
+        frm1.MdiParent = Me
+        frm1.Show()
+    End Sub
+
+    ' from Mainform.5.vb: Unclearedcheques
+    Private Sub Uncleared_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Uncleared.Click
+        Dim frm1 As New Unclearedcheques
+        frm1.MdiParent = Me
+        frm1.Show()
+    End Sub
+
+    ' from Mainform.5.vb: OfferLink
+    Private Sub OfferSettingsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OfferSettingsToolStripMenuItem.Click
+        Dim frm1 As New OfferLink
+        frm1.MdiParent = Me
+        frm1.Show()
+    End Sub
+
+    ' from Mainform.5.vb: Disagreed
+    Private Sub DisagreedVoucherToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DisagreedVoucherToolStripMenuItem.Click
+        Dim ds As New Disagreed
+        ds.MdiParent = Me
+        ds.Show()
+    End Sub
+
+    ' from Mainform.5.vb: GSTR1HSNNEW
+    Private Sub GSTR1HSNToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GSTR1HSNToolStripMenuItem.Click
+        Dim ds As New GSTR1HSNNEW
+        ds.MdiParent = Me
+        ds.Show()
+    End Sub
+
+    ' from Mainform.5.vb: Backup
+    Private Sub BackupToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BackupToolStripMenuItem.Click
+        Dim frm1 As New Backup
+        frm1.MdiParent = Me
+        frm1.Show()
+    End Sub
+
+    ' from Mainform.5.vb: EINVUpload
+    Private Sub Einv_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Einv.Click
+        Dim frm1 As New EINVUpload
+        frm1.MdiParent = Me
+        frm1.Show()
+    End Sub
+
+    ' from Mainform.5.vb: SalesManMaster
+    Private Sub SalesmanMasterToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalesmanMasterToolStripMenuItem1.Click
+        Dim f As New SalesManMaster
+        f.MdiParent = Me
+        f.Show()
+    End Sub
+
+    ' from Mainform.5.vb: EINV
+    Private Sub EinvCopy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EinvCopy.Click
+        Dim frm1 As New EINV
+        frm1.MdiParent = Me
+        frm1.Show()
+    End Sub
+
+    ' from Mainform.5.vb: ECRN
+    Private Sub Ecrncopy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Ecrncopy.Click
+        Dim frm1 As New ECRN
+        frm1.MdiParent = Me
+        frm1.Show()
+    End Sub
+
+    ' from Mainform.5.vb: LoyaltyType
+    Private Sub LoyaltyTypesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LoyaltyTypesToolStripMenuItem.Click
+        Dim C As New LoyaltyType
+        C.MdiParent = Me
+        C.Show()
+    End Sub
+
+    ' from Mainform.5.vb: LoyaltyMas
+    Private Sub LoyaltyMasterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LoyaltyMasterToolStripMenuItem.Click
+        Dim C As New LoyaltyMas
+        C.MdiParent = Me
+        C.Show()
+    End Sub
+
+    ' from Mainform.5.vb: LoyaltyReport
+    Private Sub LoyaltyReportToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LoyaltyReportToolStripMenuItem.Click
+        Dim C As New LoyaltyReport
+        C.MdiParent = Me
+        C.Show()
+    End Sub
+
+    ' from Mainform.5.vb: Redeem
+    Private Sub RedeemPointToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RedeemPointToolStripMenuItem.Click
+        Dim C As New Redeem
+        C.MdiParent = Me
+        C.Show()
+    End Sub
+
+    ' from Mainform.5.vb: LoyaltySummary
+    Private Sub LoyaltySumaryToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LoyaltySumaryToolStripMenuItem.Click
+        Dim C As New LoyaltySummary
+        C.MdiParent = Me
+        C.Show()
+    End Sub
+
+    ' from Mainform.5.vb: Loyaltylist
+    Private Sub LoyaltyMasterListToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LoyaltyMasterListToolStripMenuItem.Click
+        Dim C As New Loyaltylist
+        C.MdiParent = Me
+        C.Show()
+    End Sub
+
+End Class
+End Namespace
