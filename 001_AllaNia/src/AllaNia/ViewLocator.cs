@@ -12,12 +12,12 @@ namespace AllaNia
         /// </summary>
         public bool SupportsRecycling => false;
 
-        public IControl Build(object? data)
+        public Control Build(object? data)
         {
             var name = data.GetType().FullName!.Replace("ViewModel", "View");
             // Without an assembly name, Type.GetType searches only this assembly and the core
             // library.
-            var type = Type.GetType(name + "View");
+            var type = Type.GetType(name);
 
             if (type != null)
             {

@@ -1,4 +1,3 @@
-using Material.Styles;
 using System;
 
 using Avalonia;

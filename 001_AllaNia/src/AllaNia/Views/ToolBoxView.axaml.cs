@@ -5,7 +5,6 @@ using Avalonia.Markup.Xaml;
 using Avalonia.Media;
 using Avalonia.Media.Imaging;
 using Avalonia.Layout;
-using Bitmap = System.Drawing.Bitmap;
 using Avalonia;
 using Avalonia.Controls.Shapes;
 using Avalonia.Controls.Primitives;

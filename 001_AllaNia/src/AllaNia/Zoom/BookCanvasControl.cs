@@ -436,6 +436,16 @@ namespace AllaNia.Zoom
             }
         }
         
+        /// <summary>
+        /// Shows the question beside its solution over the page; its close button removes it.
+        /// </summary>
+        private void ShowQuestionAnswer(Question question)
+        {
+            var questionSolution = new QuestionSolution(question, (int)Bounds.Width, (int)Bounds.Height);
+            questionSolution.closeSolutionButton.Click += CloseSolutionScreen;
+            Children.Add(questionSolution);
+        }
+
         public void CloseSolutionScreen(object sender, EventArgs e)
         {
             CloseSolution();
@@ -443,7 +453,7 @@ namespace AllaNia.Zoom
 
         private void CloseSolution()
         {
-            IControl control = Children.FirstOrDefault(x => x is QuestionSolution);
+            Control control = Children.FirstOrDefault(x => x is QuestionSolution);
             Children.Remove(control);
         }
 

@@ -1,0 +1,9 @@
+namespace AllaNia.Zoom.Input
+{
+    /// <summary>
+    /// Receives the pointer input of a zoom control.
+    /// </summary>
+    public interface IInputTarget
+    {
+    }
+}

@@ -1,0 +1,6 @@
+namespace AllaNia.Enums
+{
+    public enum AnswerType
+    {
+    }
+}
