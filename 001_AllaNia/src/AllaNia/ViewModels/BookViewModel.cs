@@ -96,8 +96,9 @@ namespace AllaNia.ViewModels
         /// <summary>
         /// Closes the home, contents and numpad and opens the page.
         /// </summary>
-        public void GoToPage(int page)
+        public void GoToPage(object parameter)
         {
+            var page = Convert.ToInt32(parameter);
             App.ToolContext.ScreenManager.HomeIsVisible = false;
             App.ToolContext.ScreenManager.BookContentsIsVisible = false;
             App.ToolContext.ScreenManager.NumpadIsVisible = false;
@@ -108,14 +109,15 @@ namespace AllaNia.ViewModels
         /// <summary>
         /// A digit appends to the numpad's page number; -1 deletes its last digit.
         /// </summary>
-        public void NumpadNumCommand(int number)
+        public void NumpadNumCommand(object parameter)
         {
+            var number = Convert.ToInt32(parameter);
             NumPadPage = number == -1 ? NumPadPage / 10 : NumPadPage * 10 + number;
         }
 
-        public void ShowQuestionAnwer(Question question)
+        public void ShowQuestionAnwer(object question)
         {
-            ShowQuestionAnswerClicked?.Invoke(question);
+            ShowQuestionAnswerClicked?.Invoke((Question)question);
         }
 
         public void CloseTest()

@@ -1,3 +1,4 @@
+using System;
 using AllaNia.Enums;
 
 namespace AllaNia.ViewModels
@@ -107,8 +108,9 @@ namespace AllaNia.ViewModels
         /// <summary>
         /// Leaving the test or the crop screen closes it on the book canvas.
         /// </summary>
-        public void ChangeScreenMode(ScreenMode screenMode)
+        public void ChangeScreenMode(object parameter)
         {
+            var screenMode = Enum.Parse<ScreenMode>(parameter.ToString());
             var oldMode = ScreenMode;
             ScreenMode = screenMode;
             if (oldMode == ScreenMode.Test && screenMode != ScreenMode.Test)
@@ -120,8 +122,9 @@ namespace AllaNia.ViewModels
         /// <summary>
         /// Sets the background of the page on screen.
         /// </summary>
-        public void ChangeBg(BackgroundTypes backgroundType)
+        public void ChangeBg(object parameter)
         {
+            var backgroundType = Enum.Parse<BackgroundTypes>(parameter.ToString());
             var page = App.ToolContext.DocumentContainer.ContainerView;
             if (page != null)
                 page.BackgroundType = backgroundType;

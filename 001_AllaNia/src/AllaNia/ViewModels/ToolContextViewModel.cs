@@ -1,3 +1,4 @@
+using System;
 using Avalonia.Input;
 using AllaNia.Enums;
 using AllaNia.Models;
@@ -72,11 +73,11 @@ namespace AllaNia.ViewModels
             }
         }
 
-        public void AddWhiteBoardPage(bool select)
+        public void AddWhiteBoardPage(object select)
         {
             var page = new PainterViewModel($"Sayfa {DocumentContainer.ContainerViews.Count + 1}", DocumentContainer.ContainerViews.Count == 0);
             DocumentContainer.ContainerViews.Add(page);
-            if (select)
+            if (Convert.ToBoolean(select))
                 DocumentContainer.ContainerView = page;
         }
 
@@ -96,13 +97,13 @@ namespace AllaNia.ViewModels
         /// <summary>
         /// Adds a notes page, up to AppSettingsModel.NoteLimit pages.
         /// </summary>
-        public void AddNotePage(bool select)
+        public void AddNotePage(object select)
         {
             if (DocumentContainer.Notes.Count >= AppSettingsModel.NoteLimit)
                 return;
             var page = new PainterViewModel($"Not {DocumentContainer.Notes.Count + 1}", DocumentContainer.Notes.Count == 0);
             DocumentContainer.Notes.Add(page);
-            if (select)
+            if (Convert.ToBoolean(select))
                 DocumentContainer.ContainerView = page;
         }
     }

@@ -45,7 +45,7 @@ namespace AllaNia.Views
             btnThicknessBox.Foreground = AppSettingsModel.DefaultButtonColor;
             
             var eraserThicknessBox = this.FindControl<Border>("eraserThicknessBox");
-            eraserThicknessBox.IsVisible = false;
+            eraserThicknessBox?.IsVisible = false;
 
             var shapeComboBox = this.FindControl<Border>("shapeComboBox");
             shapeComboBox.IsVisible = !shapeComboBox.IsVisible;
@@ -77,7 +77,7 @@ namespace AllaNia.Views
             btnShapes.Foreground = AppSettingsModel.DefaultButtonColor;
             
             var eraserThicknessBox = this.FindControl<Border>("eraserThicknessBox");
-            eraserThicknessBox.IsVisible = false;
+            eraserThicknessBox?.IsVisible = false;
 
             var thicknessBox = this.FindControl<Border>("thicknessBox");
             thicknessBox.IsVisible = !thicknessBox.IsVisible;

@@ -39,6 +39,7 @@ namespace AllaNia.Scaling
             }
             else if (_window.Content is Control content)
             {
+                _window.Content = null;
                 _window.Content = new LayoutTransformControl
                 {
                     LayoutTransform = new ScaleTransform(scale, scale),

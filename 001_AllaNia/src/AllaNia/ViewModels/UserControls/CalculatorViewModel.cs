@@ -54,8 +54,9 @@ namespace AllaNia.ViewModels.UserControls
         /// <summary>
         /// Digits, the decimal point, sign, pi, the clear and delete keys and the memory keys.
         /// </summary>
-        public void DigitButtonPress(string button)
+        public void DigitButtonPress(object parameter)
         {
+            var button = (string)parameter;
             switch (button)
             {
                 case "C":
@@ -113,8 +114,9 @@ namespace AllaNia.ViewModels.UserControls
         /// The two-number operations; each key first works out the one before it, "=" ends the
         /// expression.
         /// </summary>
-        public void OperationButtonPress(string operation)
+        public void OperationButtonPress(object parameter)
         {
+            var operation = (string)parameter;
             var value = Value;
             if (_pendingOperation != null && !(_newNumber && operation != "="))
                 value = Calculate(_accumulator, _pendingOperation, value);
@@ -151,8 +153,9 @@ namespace AllaNia.ViewModels.UserControls
         /// <summary>
         /// The one-number functions; angles are in degrees.
         /// </summary>
-        public void SingularOperationButtonPress(string operation)
+        public void SingularOperationButtonPress(object parameter)
         {
+            var operation = (string)parameter;
             var value = Value;
             var radians = value * Math.PI / 180;
             switch (operation)

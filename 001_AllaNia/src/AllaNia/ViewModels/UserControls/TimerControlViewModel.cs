@@ -130,14 +130,14 @@ namespace AllaNia.ViewModels.UserControls
             }
         }
 
-        public void Increase(string unit)
+        public void Increase(object unit)
         {
-            Change(unit, 1);
+            Change((string)unit, 1);
         }
 
-        public void Decrease(string unit)
+        public void Decrease(object unit)
         {
-            Change(unit, -1);
+            Change((string)unit, -1);
         }
 
         private void Change(string unit, int step)
@@ -153,21 +153,21 @@ namespace AllaNia.ViewModels.UserControls
         /// <summary>
         /// "Countdown" or "Stopwatch"; the time starts again from zero.
         /// </summary>
-        public void SetType(string type)
+        public void SetType(object type)
         {
-            RemainingIsVisible = type == "Countdown";
+            RemainingIsVisible = (string)type == "Countdown";
             Clear(false);
         }
 
         /// <summary>
         /// Stops the timer and sets the time back to zero; true also clears the time set.
         /// </summary>
-        public void Clear(bool clearDuration)
+        public void Clear(object clearDuration)
         {
             if (TimerIsActive)
                 TimerStartStop();
             _elapsed = TimeSpan.Zero;
-            if (clearDuration)
+            if (Convert.ToBoolean(clearDuration))
             {
                 Hour = 0;
                 Minute = 0;
