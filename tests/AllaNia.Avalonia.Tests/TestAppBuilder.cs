@@ -8,7 +8,7 @@ namespace AllaNia.Avalonia.Tests
 {
     public class TestAppBuilder
     {
-        public static AppBuilder BuildAvaloniaApp() => AppBuilder.Configure<App>()
+        public static AppBuilder BuildAvaloniaApp() => AppBuilder.Configure(() => new App { ApplicationLifetime = Ui.Lifetime })
             .UseSkia()
             .UseHeadless(new AvaloniaHeadlessPlatformOptions { UseHeadlessDrawing = false });
     }

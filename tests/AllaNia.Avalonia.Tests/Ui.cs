@@ -2,6 +2,7 @@ using System;
 using System.Linq;
 using Avalonia;
 using Avalonia.Controls;
+using Avalonia.Controls.ApplicationLifetimes;
 using Avalonia.Headless;
 using Avalonia.Input;
 using Avalonia.LogicalTree;
@@ -17,10 +18,28 @@ namespace AllaNia.Avalonia.Tests
     /// </summary>
     public static class Ui
     {
+        public static readonly ClassicDesktopStyleApplicationLifetime Lifetime = new ClassicDesktopStyleApplicationLifetime();
+
+        private static readonly System.Collections.Generic.List<Window> _windows = new System.Collections.Generic.List<Window>();
+
+        static Ui()
+        {
+            Window.WindowOpenedEvent.AddClassHandler(typeof(Window), (sender, e) => _windows.Add((Window)sender));
+            Window.WindowClosedEvent.AddClassHandler(typeof(Window), (sender, e) => _windows.Remove((Window)sender));
+        }
+
+        /// <summary>
+        /// The windows open in the test.
+        /// </summary>
+        public static System.Collections.Generic.IReadOnlyList<Window> Windows => _windows;
+
         public static MainWindow OpenMainWindow()
         {
+            foreach (var open in _windows.ToList())
+                open.Close();
             App.ToolContext = new ToolContextViewModel();
             var window = new MainWindow { DataContext = App.ToolContext, Width = 1280, Height = 1024 };
+            Lifetime.MainWindow = window;
             window.Show();
             Settle();
             return window;
