@@ -62,6 +62,10 @@ for entry in "allaniamas master.sql master-seed.sql" "allaniaac accounts.sql acc
         "${PSQL[@]}" -U postgres -d postgres -c "create database $1 owner allania"
         "${PSQL[@]}" -U postgres -d "$1" -c "create extension if not exists citext"
         "${PSQL[@]}" -U allania -d "$1" -f "$HERE/sql/$2"
+        # the tables of each module's screens: sql/<catalog schema>.<module>.sql
+        for extra in "$HERE/sql/${2%.sql}".*.sql; do
+            [ -e "$extra" ] && "${PSQL[@]}" -U allania -d "$1" -f "$extra"
+        done
         [ "$3" != - ] && "${PSQL[@]}" -U allania -d "$1" -f "$HERE/sql/$3"
     fi
 done
