@@ -1,4 +1,4 @@
-' Stands in for DevExpress (DevExpress.Utils, DevExpress.Data, DevExpress.LookAndFeel, DevExpress.Skins,
+' Stands in for DevExpress (DevExpress.Utils, DevExpress.Data, DevExpress.LookAndFeel,
 ' DevExpress.Export), which can't be had here: the enums and appearance objects the program's grids use.
 Imports System.Drawing.Drawing2D
 
@@ -22,14 +22,6 @@ Namespace DevExpress.Utils
         Numeric = 1
         DateTime = 2
         [Custom] = 3
-    End Enum
-
-    Public Enum Locations
-        [Default] = 0
-        Top = 1
-        Bottom = 2
-        Left = 3
-        Right = 4
     End Enum
 
     Public Enum GroupElementLocation
@@ -166,19 +158,6 @@ Namespace DevExpress.Utils
 
 End Namespace
 
-Namespace DevExpress.Utils.Svg
-    ''' <summary>An SVG picture from a resource; the stand-in keeps it and draws nothing from it.</summary>
-    Public Class SvgImage
-    End Class
-End Namespace
-
-Namespace DevExpress.Utils.Drawing
-    Public Enum ImageLayoutMode
-        [Default] = 0
-        ZoomInside = 1
-    End Enum
-End Namespace
-
 Namespace DevExpress.LookAndFeel
     Public Enum LookAndFeelStyle
         Flat = 0
@@ -195,15 +174,6 @@ Namespace DevExpress.LookAndFeel
         Public Property SkinName As String = ""
         Public Property SkinMaskColor As Color = Color.Empty
         Public Property SkinMaskColor2 As Color = Color.Empty
-    End Class
-End Namespace
-
-Namespace DevExpress.Skins
-    Public Class SkinPaddingEdges
-        Public Property Left As Integer
-        Public Property Right As Integer
-        Public Property Top As Integer
-        Public Property Bottom As Integer
     End Class
 End Namespace
 
