@@ -350,6 +350,7 @@ Namespace DevExpress.XtraPrinting
             AddHandler print.Click, Sub() PrintLines(lines, ps.PageSettings)
             AddHandler close.Click, Sub() frm.Close()
             AddHandler frm.KeyDown, Sub(s, e) If e.KeyCode = Keys.Escape Then frm.Close()
+            AddHandler frm.Shown, Sub() box.Select(0, 0)
             bar.Controls.Add(print)
             bar.Controls.Add(close)
             frm.Controls.Add(box)

@@ -176,8 +176,11 @@ Namespace DevExpress.XtraGrid.Views.Base
             Return Columns.Where(Function(c) c.GroupIndex >= 0).OrderBy(Function(c) c.GroupIndex).ToList()
         End Function
 
+        ''' <summary>The columns the grid shows: the group columns first (the rows are sorted by them), then the visible ones.</summary>
         Friend Function DisplayColumns() As List(Of GridColumn)
-            Return Columns.Where(Function(c) c.Visible AndAlso c.GroupIndex < 0).OrderBy(Function(c) c.VisibleIndex).ToList()
+            Dim cols = GroupColumns()
+            cols.AddRange(Columns.Where(Function(c) c.Visible AndAlso c.GroupIndex < 0).OrderBy(Function(c) c.VisibleIndex))
+            Return cols
         End Function
 
         Public ReadOnly Property VisibleColumns As IList(Of GridColumn)
