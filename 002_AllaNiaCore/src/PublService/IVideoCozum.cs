@@ -4,6 +4,7 @@ namespace AllaNia.Core.PublService
     /// <summary>
     /// Supports both synchronous and asynchronous service operation calls.
     /// </summary>
+    [System.ServiceModel.ServiceContract]
     public interface IVideoCozum
     {
         /// <summary>

@@ -7,26 +7,38 @@ namespace AllaNia.Core.PublService {
     public class VideoSolutionClient : System.ServiceModel.ClientBase<IVideoCozum>, IVideoCozum {
         
         /// <summary>
-        /// Uses the single endpoint for IVideoCozum in the application configuration; this throws
-        /// if that configuration has no such endpoint or more than one.
+        /// Uses the default endpoint: SettingService.PublServiceUrl over a basic HTTP binding.
         /// </summary>
-        public VideoSolutionClient() {
+        public VideoSolutionClient() : 
+                base(DefaultBinding(), DefaultEndpointAddress()) {
         }
         
         public VideoSolutionClient(string endpointConfigurationName) : 
-                base(endpointConfigurationName) {
+                base(DefaultBinding(), DefaultEndpointAddress()) {
         }
         
         /// <summary>
-        /// The address given here overrides the one in the named endpoint configuration, while
-        /// binding and behaviors still come from that configuration.
+        /// The address given here overrides SettingService.PublServiceUrl; the endpoint
+        /// configuration name is not read.
         /// </summary>
         public VideoSolutionClient(string endpointConfigurationName, string remoteAddress) : 
-                base(endpointConfigurationName, remoteAddress) {
+                base(DefaultBinding(), new System.ServiceModel.EndpointAddress(remoteAddress)) {
         }
         
         public VideoSolutionClient(string endpointConfigurationName, System.ServiceModel.EndpointAddress remoteAddress) : 
-                base(endpointConfigurationName, remoteAddress) {
+                base(DefaultBinding(), remoteAddress) {
+        }
+        
+        /// <summary>
+        /// .NET reads no endpoint configuration: every endpoint is a basic HTTP binding, at the
+        /// address in SettingService.PublServiceUrl unless one is given.
+        /// </summary>
+        private static System.ServiceModel.Channels.Binding DefaultBinding() {
+            return new System.ServiceModel.BasicHttpBinding { MaxReceivedMessageSize = int.MaxValue };
+        }
+        
+        private static System.ServiceModel.EndpointAddress DefaultEndpointAddress() {
+            return new System.ServiceModel.EndpointAddress(AllaNia.Core.Services.SettingService.PublServiceUrl);
         }
         
         /// <summary>

@@ -1,6 +1,5 @@
 using System.Windows;
 using AllaNia.Core.Services;
-using AllaNia.Core.Utils;
 
 namespace AllaNia.Core.UserControls
 {

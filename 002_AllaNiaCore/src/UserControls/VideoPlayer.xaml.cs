@@ -329,7 +329,7 @@ namespace AllaNia.Core.UserControls
 
         private void btnSubtitleDecreaseSize_Click(object sender, RoutedEventArgs e)
         {
-            _subtitleControl?.ChangeFontSize();
+            _subtitleControl?.ChangeFontSize(false);
         }
 
         #endregion

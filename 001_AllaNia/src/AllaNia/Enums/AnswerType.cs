@@ -1,0 +1,7 @@
+namespace AllaNia.Enums
+{
+    public enum AnswerType
+    {
+        None
+    }
+}

@@ -1,0 +1,12 @@
+namespace AllaNia.Enums
+{
+    public enum BackgroundTypes
+    {
+        Null,
+        Lined,
+        Squared,
+        Dotted,
+        Izometrik,
+        Music
+    }
+}

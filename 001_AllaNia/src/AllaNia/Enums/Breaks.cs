@@ -1,0 +1,9 @@
+namespace AllaNia.Enums
+{
+    public enum Breaks
+    {
+        Normal,
+        Narrow,
+        Wide
+    }
+}

@@ -1,0 +1,8 @@
+namespace AllaNia.Enums
+{
+    public enum GeneralTypes
+    {
+        Undefined,
+        Index
+    }
+}

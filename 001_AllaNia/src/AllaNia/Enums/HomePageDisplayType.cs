@@ -1,0 +1,10 @@
+namespace AllaNia.Enums
+{
+    public enum HomePageDisplayType
+    {
+        UserHomePage,
+        HomePageWithImage,
+        HomePageWithText,
+        SpecialHomePage
+    }
+}

@@ -1,0 +1,9 @@
+namespace AllaNia.Enums
+{
+    public enum QuestionType
+    {
+        General,
+        AcikUclu,
+        YaziliSorulari
+    }
+}

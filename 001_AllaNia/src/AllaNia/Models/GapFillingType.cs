@@ -1,0 +1,6 @@
+namespace AllaNia.Models
+{
+    public class GapFillingType
+    {
+    }
+}

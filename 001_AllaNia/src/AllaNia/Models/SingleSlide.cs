@@ -1,0 +1,9 @@
+namespace AllaNia.Models
+{
+    public class SingleSlide
+    {
+        public string Image { get; set; }
+        public string Sound { get; set; }
+        public string Message { get; set; }
+    }
+}

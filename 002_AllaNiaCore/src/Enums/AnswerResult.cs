@@ -1,0 +1,11 @@
+namespace AllaNia.Core.Enums
+{
+    public enum AnswerResult
+    {
+        None,
+        Null,
+        Empty,
+        True,
+        False
+    }
+}

@@ -1,0 +1,9 @@
+namespace AllaNia.Core.Enums
+{
+    public enum BookModes
+    {
+        Normal,
+        Presentation,
+        PreparePresentation
+    }
+}

@@ -1,0 +1,7 @@
+namespace AllaNia.Core.Enums
+{
+    public enum GapFillingToolBoxType
+    {
+        FillBlanks
+    }
+}

@@ -1,0 +1,13 @@
+namespace AllaNia.Core.Enums
+{
+    public enum GeneralFilterType
+    {
+        Null,
+        Publisher,
+        Title,
+        TestNo,
+        Subject,
+        SubSubject,
+        QuestionType
+    }
+}

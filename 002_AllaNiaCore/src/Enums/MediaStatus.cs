@@ -1,0 +1,10 @@
+namespace AllaNia.Core.Enums
+{
+    public enum MediaStatus
+    {
+        Open,
+        Play,
+        Pause,
+        Stop
+    }
+}

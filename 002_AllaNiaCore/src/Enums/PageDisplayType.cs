@@ -1,0 +1,9 @@
+namespace AllaNia.Core.Enums
+{
+    public enum PageDisplayType
+    {
+        Single,
+        Double,
+        SingleHalf
+    }
+}

@@ -1,0 +1,15 @@
+namespace AllaNia.Core.Enums
+{
+    public enum Shapes
+    {
+        Line,
+        Circle,
+        Triangle,
+        Square,
+        Rectangle,
+        Pentagon,
+        Hexagon,
+        Star,
+        PolyLine
+    }
+}

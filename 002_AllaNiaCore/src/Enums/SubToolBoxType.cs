@@ -1,0 +1,14 @@
+namespace AllaNia.Core.Enums
+{
+    public enum SubToolBoxType
+    {
+        Null,
+        ColorAndThicknessBox,
+        OnlyColorBox,
+        EraserSizeBox,
+        SelectShapeBox,
+        SelectPageBox,
+        NumericKeyboardBox,
+        SettingBox
+    }
+}

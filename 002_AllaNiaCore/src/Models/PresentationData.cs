@@ -1,0 +1,6 @@
+namespace AllaNia.Core.Models
+{
+    public class PresentationData
+    {
+    }
+}

@@ -1,0 +1,6 @@
+namespace AllaNia.Core.Services
+{
+    public class EncryptionService
+    {
+    }
+}
