@@ -7,7 +7,6 @@ using System.Windows;
 using System.Windows.Controls;
 using System.Windows.Input;
 using System.Windows.Media.Imaging;
-using AllaNia.Core.Common.Utils.Singleton;
 using AllaNia.Core.Enums;
 using AllaNia.Core.Events;
 using AllaNia.Core.Models;

@@ -17,7 +17,7 @@ using AllaNia.Core.Properties;
 using AllaNia.Core.Services;
 using AllaNia.Core.UserControls;
 using AllaNia.UserControls;
-using ActivityType = AllaNia.Core.Enums.ActivityType;
+using ActivityType = AllaNia.Enums.ActivityType;
 using Image = System.Windows.Controls.Image;
 using Resources = AllaNia.Core.Properties.Resources;
 

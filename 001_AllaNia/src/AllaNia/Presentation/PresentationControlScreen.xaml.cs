@@ -10,9 +10,9 @@ namespace AllaNia.Presentation
 {
 	public partial class PresentationControlScreen : Window
 	{
-		public event Core.Events.VoidMethodDelegate PresentationScreenIsClosed;
-		public event Core.Events.MethodWithDataDelegate EditPresentationClicked;
-		public event Core.Events.MethodWithDataDelegate OpenPresentationClicked;
+		public event VoidMethodDelegate PresentationScreenIsClosed;
+		public event MethodWithDataDelegate EditPresentationClicked;
+		public event MethodWithDataDelegate OpenPresentationClicked;
 
 		private PresentationDataRow _selectedPresentationDataRow = null;
 		private readonly SolidColorBrush _activeColor = new SolidColorBrush(Color.FromRgb(70, 170, 244));     

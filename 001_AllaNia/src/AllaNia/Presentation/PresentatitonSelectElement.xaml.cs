@@ -1,4 +1,3 @@
-using AllaNia.Core.Data;
 using AllaNia.Core.Events;
 using AllaNia.Core.Models;
 using AllaNia.Core.Services;

@@ -1,8 +1,6 @@
 using Newtonsoft.Json;
-using AllaNia.Core.Const;
 using AllaNia.Core.Events;
 using AllaNia.Core.Models;
-using AllaNia.Core.Packer;
 using AllaNia.Core.Services;
 using AllaNia.Login;
 using System;
@@ -15,7 +13,6 @@ using System.Net;
 using System.Reflection;
 using System.Resources;
 using System.Threading;
-using System.Web.Script.Serialization;
 using System.Windows;
 using System.Windows.Input;
 using System.Windows.Media;
@@ -101,7 +98,7 @@ namespace AllaNia.Library.UserControls
                 t.Version = 1;
                 t.PublisherGuid = SettingService.PublisherGuid;
 
-                var json = new JavaScriptSerializer().Serialize(t);
+                var json = JsonConvert.SerializeObject(t);
                 var p = new Jauab();
                 var auab = CommonService.GetEncrypt(json, SettingService.CommKey);
 
