@@ -21,8 +21,8 @@ namespace AllaNia
             try
             {
                 InitializeComponent();
-                txtSf1.Text = Resources.allania_selectpage_page + " " + displayPageNo1;
-                txtSf2.Text = Resources.allania_selectpage_page + " " + displayPageNo2;
+                txtSf1.Text = AllaNia.Core.Properties.Resources.allania_selectpage_page + " " + displayPageNo1;
+                txtSf2.Text = AllaNia.Core.Properties.Resources.allania_selectpage_page + " " + displayPageNo2;
                 // Page numbers ride in Tag so the click handlers read the real page index, while
                 // the labels show the display numbers, which may differ.
                 brd1.Tag = page1;

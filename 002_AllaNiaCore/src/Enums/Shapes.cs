@@ -10,6 +10,7 @@ namespace AllaNia.Core.Enums
         Pentagon,
         Hexagon,
         Star,
-        PolyLine
+        PolyLine,
+        Freehand
     }
 }

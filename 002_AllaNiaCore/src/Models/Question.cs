@@ -1,6 +1,14 @@
+using AllaNia.Core.Enums;
+
 namespace AllaNia.Core.Models
 {
-    public class Question
+    /// <summary>
+    /// A question of the book (its Definition) with the student's answer to it.
+    /// </summary>
+    public class Question : Definition
     {
+        public string StudentAnswer = "";
+        public bool IsAnswered;
+        public AnswerResult Result = AnswerResult.None;
     }
 }

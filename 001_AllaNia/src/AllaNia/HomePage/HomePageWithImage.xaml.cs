@@ -69,7 +69,7 @@ namespace AllaNia.HomePage
         private void HomePage_Loaded(object sender, RoutedEventArgs e)
         {
             // The library button appears only when more than one book is available.
-            pnlLibrary.Visibility = Library.Books.Count > 1 ? Visibility.Visible : Visibility.Collapsed;
+            pnlLibrary.Visibility = Core.Models.Library.Books.Count > 1 ? Visibility.Visible : Visibility.Collapsed;
             // A stored LastPage of 0 means there is no page to return to, so the button is hidden.
             rememberLastPage.Visibility = _bookSettings.LastPage != 0 ? Visibility.Visible : Visibility.Collapsed;
             LoadBookContents();

@@ -88,7 +88,7 @@ namespace AllaNia.HomePage
         private void HomePage_Loaded(object sender, RoutedEventArgs e)
         {
             // The library button is only useful when more than one book is installed.
-            pnlLibrary.Visibility = Library.Books.Count > 1 ? Visibility.Visible : Visibility.Collapsed;
+            pnlLibrary.Visibility = Core.Models.Library.Books.Count > 1 ? Visibility.Visible : Visibility.Collapsed;
             // A LastPage of 0 means no page has been saved, so the resume button is hidden.
             rememberLastPage.Visibility = _bookSettings.LastPage != 0 ? Visibility.Visible : Visibility.Collapsed;
             LoadBookContents();

@@ -74,7 +74,7 @@ namespace AllaNia.HomePage
         private void EnglishHomePage_Loaded(object sender, RoutedEventArgs e)
         {
             // The library button only appears when more than one book is loaded.
-            if (Library.Books.Count > 1)
+            if (Core.Models.Library.Books.Count > 1)
                 pnlLibrary.Visibility = Visibility.Visible;
             else
                 pnlLibrary.Visibility = Visibility.Collapsed;
@@ -660,7 +660,7 @@ namespace AllaNia.HomePage
 
         private void brdClose_MouseDown(object sender, MouseButtonEventArgs e)
         {
-            var result = CommonService.ShowMessage(Resources.allania_quitapplicationmessage, "AllaNia",
+            var result = CommonService.ShowMessage(AllaNia.Core.Properties.Resources.allania_quitapplicationmessage, "AllaNia",
                 MessageBoxButton.YesNo, MessageBoxImage.Question);
             if (result == MessageBoxResult.Yes)
                 Application.Current.Shutdown();

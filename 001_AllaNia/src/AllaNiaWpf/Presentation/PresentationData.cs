@@ -7,5 +7,6 @@ namespace AllaNia.Presentation
     {
         public string PresentationName { get; set; }
         public long CreatedDateTick { get; set; }
+        public int IsActive { get; set; } = 1;
     }
 }

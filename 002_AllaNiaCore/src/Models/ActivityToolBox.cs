@@ -1,6 +1,0 @@
-namespace AllaNia.Core.Models
-{
-    public class ActivityToolBox
-    {
-    }
-}
