@@ -15,6 +15,7 @@ namespace AllaNia.Core.Models
         public string Description { get; set; }
         public string Image { get; set; }
         public int Page { get; set; }
+        public int Order { get; set; }
         public string ContentPath { get; set; }
         public ActivityType ActivityType { get; set; }
         public ActivityModel Activity { get; set; }

@@ -7,7 +7,7 @@ namespace AllaNia.Core.Models
     public class QuestionAnswer
     {
         public string Text { get; set; }
-        public int AnswerIndex { get; set; }
+        public int AnswerIndex;
         public bool IsQuestion { get; set; }
         public bool IsUsed { get; set; }
         public int RandomOrderValue { get; set; }

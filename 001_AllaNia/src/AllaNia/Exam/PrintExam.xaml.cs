@@ -522,7 +522,7 @@ namespace AllaNia.Exam
                 for (var i = 0; i < _examInfoRows.Count; i++)
                 {
                     var boxInfo = new RectangleF(x2, 23 + (6 * i) - 2, 190, fark);
-                    e.Graphics.DrawString(_examInfoRows[i], new Font("arial tur", 9, FontStyle.Bold),
+                    e.Graphics.DrawString(_examInfoRows[i], new Font("arial tur", 9, System.Drawing.FontStyle.Bold),
                         Brushes.Black, boxInfo,
                         new StringFormat
                         {
@@ -591,7 +591,7 @@ namespace AllaNia.Exam
         {
             try
             {
-                var fontBaslik = new Font("arial tur", 11, FontStyle.Bold);
+                var fontBaslik = new Font("arial tur", 11, System.Drawing.FontStyle.Bold);
                 var font = new Font("arial tur", 10);
                 var pen = new Pen(Brushes.Black, 0.2f);
                 var brush = Brushes.Black;
@@ -682,7 +682,7 @@ namespace AllaNia.Exam
                 var bounds4 = new RectangleF(
                     (float)(soruInfo.PagePositionLeft - 3 - 10), yukseklik, 10, 10);
                 e.Graphics.DrawString((soruInfo.TemporaryQuestionNo) + ".",
-                    new Font("arial tur", 10, FontStyle.Bold),
+                    new Font("arial tur", 10, System.Drawing.FontStyle.Bold),
                     Brushes.Black, bounds4,
                     new StringFormat
                     {

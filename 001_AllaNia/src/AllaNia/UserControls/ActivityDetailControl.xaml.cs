@@ -1412,12 +1412,12 @@ namespace AllaNia.UserControls
         {
             if (isCorrect)
             {
-                var player = new SoundPlayer(Properties.Resources.correct);
+                var player = new System.Media.SoundPlayer(Properties.Resources.correct);
                 player.Play();
             }
             else
             {
-                var player = new SoundPlayer(Properties.Resources.wrong);
+                var player = new System.Media.SoundPlayer(Properties.Resources.wrong);
                 player.Play();
             }
         }
