@@ -4,6 +4,7 @@ namespace AllaNia.Enums
     {
         General,
         AcikUclu,
-        YaziliSorulari
+        YaziliSorulari,
+        BoslukDoldurma
     }
 }
