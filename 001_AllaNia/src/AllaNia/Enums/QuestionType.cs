@@ -1,0 +1,10 @@
+namespace AllaNia.Enums
+{
+    public enum QuestionType
+    {
+        General,
+        AcikUclu,
+        YaziliSorulari,
+        BoslukDoldurma
+    }
+}
