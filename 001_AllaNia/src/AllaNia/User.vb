@@ -664,6 +664,6 @@ Public Class EInvoiceResultDataModel
 End Class
 
 Public Class EInvoiceErrorResultModel
-    Public Property ErrorDetails As List(Of EInvoiceErrorList)
+    Public Property ErrorDetails As List(Of ErrorList)
 End Class
 End Namespace

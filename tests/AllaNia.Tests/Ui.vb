@@ -1,0 +1,112 @@
+Imports System.Reflection
+Imports System.Threading
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Runs the tests' form work on one long-lived UI thread (WinForms wants every form on the thread
+''' that made it), starts the program the way its Startup event does, and answers message boxes,
+''' keeping their texts.
+''' </summary>
+Public NotInheritable Class Ui
+    Private Shared ReadOnly Ready As New ManualResetEvent(False)
+    Private Shared Marshal As Control
+    Private Shared Started As Boolean
+    Public Shared ReadOnly Messages As New List(Of String)
+
+    Shared Sub New()
+        Dim t As New Thread(Sub()
+                                Marshal = New Control()
+                                Dim h = Marshal.Handle
+                                Dim answer As New System.Windows.Forms.Timer With {.Interval = 100}
+                                AddHandler answer.Tick, AddressOf AnswerMessageBoxes
+                                answer.Start()
+                                Ready.Set()
+                                Application.Run()
+                            End Sub)
+        t.IsBackground = True
+        t.SetApartmentState(ApartmentState.STA)
+        t.Start()
+        Ready.WaitOne()
+    End Sub
+
+    Private Shared Sub AnswerMessageBoxes(sender As Object, e As EventArgs)
+        For Each f As Form In Application.OpenForms
+            If f.GetType().Name = "MessageBoxForm" Then
+                Dim fi = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+                SyncLock Messages
+                    Messages.Add(CStr(fi?.GetValue(f)))
+                End SyncLock
+                f.Close()
+                Exit For
+            End If
+        Next
+    End Sub
+
+    ''' <summary>Runs body on the UI thread; an exception there fails the test.</summary>
+    Public Shared Sub Run(body As Action)
+        Dim err As Exception = Nothing
+        Marshal.Invoke(New MethodInvoker(Sub()
+                                             Try
+                                                 If Not Started Then
+                                                     Start()
+                                                     Started = True
+                                                 End If
+                                                 body()
+                                             Catch ex As Exception
+                                                 err = ex
+                                             End Try
+                                         End Sub))
+        If err IsNot Nothing Then Throw New Exception(err.ToString(), err)
+    End Sub
+
+    ''' <summary>The program's own Startup event: service URL, master catalog and m_MasCode.</summary>
+    Private Shared Sub Start()
+        Dim app = GetType(allaNia.UnitSel).Assembly.GetType("My.MyApplication")
+        Dim inst = Activator.CreateInstance(app, True)
+        app.GetMethod("MyApplication_Startup", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(inst, New Object() {Nothing, Nothing})
+    End Sub
+
+    ''' <summary>Lets the forms work until cond holds (or fails after seconds).</summary>
+    Public Shared Sub Until(cond As Func(Of Boolean), Optional seconds As Integer = 20)
+        Dim stopAt = DateTime.Now.AddSeconds(seconds)
+        Do Until cond()
+            If DateTime.Now > stopAt Then Throw New TimeoutException("condition not met")
+            Application.DoEvents()
+            Thread.Sleep(20)
+        Loop
+    End Sub
+
+    Public Shared Function Open(Of T As Form)() As T
+        Return Application.OpenForms.OfType(Of T)().FirstOrDefault()
+    End Function
+
+    Public Shared Function LastMessage() As String
+        SyncLock Messages
+            Return If(Messages.Count = 0, Nothing, Messages(Messages.Count - 1))
+        End SyncLock
+    End Function
+
+    ''' <summary>UnitSel → company DEMO TRADERS → its year → AppLogin as the program opens them.</summary>
+    Public Shared Function OpenLogin() As allaNia.AppLogin
+        Dim u As New allaNia.UnitSel()
+        u.Show()
+        Until(Function() u.DgvVehicle.Rows.Count > 0)
+        u.DgvVehicle.CurrentCell = u.DgvVehicle.Rows(0).Cells("FM_NM")
+        u.cmdSave.PerformClick()
+        Until(Function() u.DgvYear.Rows.Count > 0)
+        u.CmdYok.PerformClick()
+        Until(Function() Open(Of allaNia.AppLogin)() IsNot Nothing)
+        Return Open(Of allaNia.AppLogin)()
+    End Function
+
+    ''' <summary>Logs in through AppLogin and waits for the main window.</summary>
+    Public Shared Function Login(user As String, pwd As String) As allaNia.Mainform
+        Dim l = OpenLogin()
+        l.txtName.Text = user
+        l.txtPassword.Text = pwd
+        l.CmdYok.PerformClick()
+        Until(Function() Open(Of allaNia.Mainform)() IsNot Nothing AndAlso Open(Of allaNia.Mainform)().Visible)
+        Return Open(Of allaNia.Mainform)()
+    End Function
+End Class
