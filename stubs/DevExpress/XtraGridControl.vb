@@ -7,7 +7,7 @@ Imports DevExpress.XtraGrid.Views.Base
 Namespace DevExpress.XtraGrid
 
     Public Class GridControl
-        Inherits UserControl
+        Inherits Control
         Implements ISupportInitialize
 
         Public Const InvalidRowHandle As Integer = -2147483648
@@ -96,6 +96,10 @@ Namespace DevExpress.XtraGrid
             End If
         End Sub
 
+        Friend Sub BeginInvokeIfCreated(action As Action)
+            If IsHandleCreated Then BeginInvoke(action) Else action()
+        End Sub
+
         Friend Sub ScheduleFooter()
             If IsHandleCreated Then
                 BeginInvoke(New MethodInvoker(Sub() SetFooter(MainColumnView?.FooterText())))
@@ -126,6 +130,8 @@ Namespace DevExpress.XtraGrid
 
         Protected Overrides Sub OnHandleCreated(e As EventArgs)
             MyBase.OnHandleCreated(e)
+            ' The focused part of the grid answers to the grid's name, as the grid itself does.
+            m_Grid.Name = Name
             MainColumnView?.EnsureLayout()
         End Sub
 
@@ -185,7 +191,12 @@ Namespace DevExpress.XtraGrid
 
         Protected Overrides Sub OnCellValueNeeded(e As DataGridViewCellValueEventArgs)
             MyBase.OnCellValueNeeded(e)
-            View?.UnboundValueNeeded(e)
+            View?.CellValueNeeded(e)
+        End Sub
+
+        Protected Overrides Sub OnCellValuePushed(e As DataGridViewCellValueEventArgs)
+            MyBase.OnCellValuePushed(e)
+            View?.CellValuePushed(e)
         End Sub
 
         Protected Overrides Sub OnCellPainting(e As DataGridViewCellPaintingEventArgs)
@@ -213,7 +224,7 @@ Namespace DevExpress.XtraGrid
 
         Protected Overrides Sub OnCellValidating(e As DataGridViewCellValidatingEventArgs)
             MyBase.OnCellValidating(e)
-            If IsCurrentCellInEditMode AndAlso IsCurrentCellDirty AndAlso View IsNot Nothing AndAlso Not e.Cancel Then View.ValidateEdit(e)
+            If View IsNot Nothing AndAlso Not e.Cancel Then View.ValidateEdit(e)
         End Sub
 
         Protected Overrides Sub OnCellParsing(e As DataGridViewCellParsingEventArgs)
@@ -236,8 +247,26 @@ Namespace DevExpress.XtraGrid
         End Sub
 
         Protected Overrides Sub OnKeyDown(e As KeyEventArgs)
+            If e.KeyCode = Keys.Enter AndAlso Not e.Control AndAlso Not e.Alt Then
+                EnterKey(e.KeyData)
+                e.Handled = True
+                Exit Sub
+            End If
             m_Owner.GridKeyDown(e)
             If Not e.Handled Then MyBase.OnKeyDown(e)
+        End Sub
+
+        ''' <summary>Enter opens the cell's editor, or posts the edited value, and stays in the cell; the view's
+        ''' KeyDown sees it (after the value is posted).</summary>
+        Private Sub EnterKey(keyData As Keys)
+            If IsCurrentCellInEditMode Then
+                If Not EndEdit() OrElse IsCurrentCellInEditMode Then Exit Sub
+                m_Owner.GridKeyDown(New KeyEventArgs(keyData))
+                Exit Sub
+            End If
+            Dim e As New KeyEventArgs(keyData)
+            m_Owner.GridKeyDown(e)
+            If Not e.Handled AndAlso CurrentCell IsNot Nothing AndAlso Not CurrentCell.ReadOnly Then BeginEdit(True)
         End Sub
 
         Protected Overrides Sub OnKeyPress(e As KeyPressEventArgs)
@@ -245,10 +274,15 @@ Namespace DevExpress.XtraGrid
             If Not e.Handled Then MyBase.OnKeyPress(e)
         End Sub
 
-        ''' <summary>Enter, Tab and Escape are taken by the DataGridView before KeyDown: the view sees them first.</summary>
+        ''' <summary>Enter, Tab and Escape are taken by the DataGridView before KeyDown: the view sees them first.
+        ''' Enter opens the cell's editor, or posts the edited value, and stays in the cell.</summary>
         Protected Overrides Function ProcessDialogKey(keyData As Keys) As Boolean
             Dim key = keyData And Keys.KeyCode
-            If Not IsCurrentCellInEditMode AndAlso (key = Keys.Enter OrElse key = Keys.Tab OrElse key = Keys.Escape) Then
+            If key = Keys.Enter AndAlso (keyData And (Keys.Control Or Keys.Alt)) = Keys.None Then
+                EnterKey(keyData)
+                Return True
+            End If
+            If Not IsCurrentCellInEditMode AndAlso (key = Keys.Tab OrElse key = Keys.Escape) Then
                 Dim e As New KeyEventArgs(keyData)
                 m_Owner.GridKeyDown(e)
                 If e.Handled OrElse e.SuppressKeyPress Then Return True
@@ -273,6 +307,13 @@ Namespace DevExpress.XtraGrid
 
         Public Sub New()
         End Sub
+
+        Public Overrides Function Clone() As Object
+            Dim c As New MaskBoxCell()
+            c.Style = Style
+            c.ValueType = ValueType
+            Return c
+        End Function
 
         Public Overrides ReadOnly Property EditType As Type
             Get

@@ -1,6 +1,8 @@
 ' Stands in for DevExpress (DevExpress.XtraGrid views: BaseView, ColumnView, GridView, CardView, LayoutView),
-' which can't be had here. A view works on the DataView of the grid's DataSource; a row handle is the index
-' of a row in that DataView (grouping sorts by the group columns, the group summaries go in the footer).
+' which can't be had here. A view works on a DataView of the grid's DataSource; a row handle is the index
+' of a row in that DataView (grouping sorts by the group columns, the group summaries go in the footer). The
+' grid shows the rows in virtual mode; the new-item row is a detached row added to the table once it is
+' given a value and left.
 Imports System.ComponentModel
 Imports DevExpress.Utils
 Imports DevExpress.Data
@@ -82,6 +84,12 @@ Namespace DevExpress.XtraGrid.Views.Base
         Private m_ActiveEditor As DevExpress.XtraEditors.BaseEdit
         Private m_PendingValue As Object
         Private m_HasPending As Boolean
+        Private m_Editing As Boolean
+        Private ReadOnly m_HookedEditors As New List(Of Control)
+        Private m_EditStartText As String
+        Private m_ShowNewRow As Boolean
+        Private m_NewRow As DataRow
+        Private m_NewRowDirty As Boolean
 
         Public Sub New()
             Columns = New GridColumnCollection(Me)
@@ -120,10 +128,14 @@ Namespace DevExpress.XtraGrid.Views.Base
 
         Friend Overrides Sub Bind()
             Dim dv As DataView = ResolveSource(GridControl?.DataSource)
+            If m_Data IsNot Nothing Then RemoveHandler m_Data.ListChanged, AddressOf Data_ListChanged
+            m_NewRow = Nothing
+            m_NewRowDirty = False
             If dv Is Nothing Then
                 m_Data = Nothing
             Else
                 m_Data = New DataView(dv.Table, dv.RowFilter, dv.Sort, dv.RowStateFilter)
+                AddHandler m_Data.ListChanged, AddressOf Data_ListChanged
                 m_SortField = ""
                 If Columns.Count = 0 Then PopulateColumns()
             End If
@@ -241,10 +253,7 @@ Namespace DevExpress.XtraGrid.Views.Base
                 Dim keepRow = m_FocusedHandle
                 Dim keepCol = m_FocusedColumn
                 If g.IsCurrentCellInEditMode Then g.EndEdit()
-                If g.DataSource IsNot m_Data Then
-                    g.DataSource = Nothing
-                    g.Columns.Clear()
-                End If
+                g.RowCount = 0
                 g.Columns.Clear()
                 Dim editable = OptionsBehavior.Editable AndAlso Not OptionsBehavior.ReadOnly
                 For Each c In DisplayColumns()
@@ -252,8 +261,8 @@ Namespace DevExpress.XtraGrid.Views.Base
                     gc.Tag = c
                     gc.Name = "dx" & Columns.IndexOf(c).ToString()
                     gc.HeaderText = c.GetCaption()
-                    If HasField(c.FieldName) Then gc.DataPropertyName = c.FieldName
                     gc.Width = Math.Max(c.Width, 5)
+                    If HasField(c.FieldName) Then gc.ValueType = Table.Columns(c.FieldName).DataType
                     gc.ReadOnly = Not editable OrElse Not c.OptionsColumn.AllowEdit OrElse c.OptionsColumn.ReadOnly OrElse Not HasField(c.FieldName)
                     gc.SortMode = If(c.OptionsColumn.AllowSort = DefaultBoolean.False OrElse Not AllowSorting(), DataGridViewColumnSortMode.NotSortable, DataGridViewColumnSortMode.Programmatic)
                     Dim ha = c.AppearanceHeader.TextOptions.ToContentAlignment()
@@ -262,10 +271,10 @@ Namespace DevExpress.XtraGrid.Views.Base
                     g.Columns.Add(gc)
                 Next
                 g.ReadOnly = Not editable
-                g.AllowUserToAddRows = editable AndAlso AllowNewItemRow() AndAlso OptionsBehavior.AllowAddRows <> DefaultBoolean.False
+                m_ShowNewRow = editable AndAlso AllowNewItemRow() AndAlso OptionsBehavior.AllowAddRows <> DefaultBoolean.False AndAlso Table IsNot Nothing
                 g.AutoSizeColumnsMode = If(ColumnAutoWidth(), DataGridViewAutoSizeColumnsMode.Fill, DataGridViewAutoSizeColumnsMode.None)
                 ApplyViewAppearance(g)
-                If g.DataSource IsNot m_Data Then g.DataSource = m_Data
+                SyncRowCount()
                 If m_SortField <> "" Then
                     For Each gc As DataGridViewColumn In g.Columns
                         If gc.SortMode = DataGridViewColumnSortMode.Programmatic AndAlso DirectCast(gc.Tag, GridColumn).FieldName = m_SortField Then
@@ -278,6 +287,57 @@ Namespace DevExpress.XtraGrid.Views.Base
                 m_Building = False
             End Try
             GridControl.SetFooter(FooterText())
+        End Sub
+
+        ''' <summary>Index of the new-item row in the grid (after the data rows), or -1 when there is none.</summary>
+        Friend ReadOnly Property NewItemIndex As Integer
+            Get
+                If Not m_ShowNewRow OrElse m_Data Is Nothing Then Return -1
+                Return m_Data.Count
+            End Get
+        End Property
+
+        Private Sub SyncRowCount()
+            Dim g = Grid
+            If g Is Nothing Then Exit Sub
+            Dim n = If(m_Data Is Nothing OrElse g.Columns.Count = 0, 0, m_Data.Count + If(m_ShowNewRow, 1, 0))
+            If g.RowCount <> n Then
+                Dim was = m_Building
+                m_Building = True
+                Try
+                    g.RowCount = n
+                Finally
+                    m_Building = was
+                End Try
+                If Not was Then CurrentCellMoved()
+            End If
+            g.Invalidate()
+        End Sub
+
+        ''' <summary>The data changed (by the program or by an edit): the grid shows the new rows and totals.</summary>
+        Private Sub Data_ListChanged(sender As Object, e As ComponentModel.ListChangedEventArgs)
+            If m_Building OrElse Grid Is Nothing Then Exit Sub
+            If e.ListChangedType = ComponentModel.ListChangedType.ItemChanged AndAlso e.NewIndex >= 0 AndAlso e.NewIndex < Grid.RowCount Then
+                Grid.InvalidateRow(e.NewIndex)
+            Else
+                SyncRowCount()
+            End If
+            RefreshAfterEdit()
+        End Sub
+
+        ''' <summary>The row being entered in the new-item row (made when first needed).</summary>
+        Private Function NewRow() As DataRow
+            If m_NewRow Is Nothing AndAlso Table IsNot Nothing Then m_NewRow = Table.NewRow()
+            Return m_NewRow
+        End Function
+
+        ''' <summary>Called when the focus leaves the new-item row: a row that was given values there joins the data.</summary>
+        Private Sub NewItemRowLeft()
+            If m_NewRow Is Nothing OrElse Not m_NewRowDirty Then Exit Sub
+            Dim r = m_NewRow
+            m_NewRow = Nothing
+            m_NewRowDirty = False
+            GridControl.BeginInvokeIfCreated(Sub() r.Table.Rows.Add(r))
         End Sub
 
         Friend Overridable Function AllowSorting() As Boolean
@@ -323,8 +383,8 @@ Namespace DevExpress.XtraGrid.Views.Base
             Dim g = Grid
             If g Is Nothing Then Exit Sub
             Dim rowIndex As Integer = -1
-            If rowHandle = GridControl.NewItemRowHandle AndAlso g.AllowUserToAddRows Then
-                rowIndex = g.NewRowIndex
+            If rowHandle = GridControl.NewItemRowHandle AndAlso NewItemIndex >= 0 Then
+                rowIndex = NewItemIndex
             ElseIf rowHandle >= 0 AndAlso rowHandle < g.RowCount Then
                 rowIndex = rowHandle
             End If
@@ -343,7 +403,7 @@ Namespace DevExpress.XtraGrid.Views.Base
             Dim g = Grid
             If g Is Nothing OrElse g.CurrentCell Is Nothing Then Return m_FocusedHandle
             Dim r = g.CurrentCell.RowIndex
-            If g.Rows(r).IsNewRow Then Return GridControl.NewItemRowHandle
+            If r = NewItemIndex Then Return GridControl.NewItemRowHandle
             Return r
         End Function
 
@@ -358,6 +418,7 @@ Namespace DevExpress.XtraGrid.Views.Base
             Dim oldCol = m_FocusedColumn
             m_FocusedHandle = newHandle
             m_FocusedColumn = newCol
+            If oldHandle = GridControl.NewItemRowHandle AndAlso newHandle <> oldHandle Then NewItemRowLeft()
             If newHandle <> oldHandle Then RaiseEvent FocusedRowChanged(Me, New FocusedRowChangedEventArgs(oldHandle, newHandle))
             If newCol IsNot oldCol Then RaiseEvent FocusedColumnChanged(Me, New FocusedColumnChangedEventArgs(oldCol, newCol))
         End Sub
@@ -428,6 +489,12 @@ Namespace DevExpress.XtraGrid.Views.Base
             Return m_Data(rowHandle)
         End Function
 
+        ''' <summary>The data row of a handle: a row of the view, or the row being entered in the new-item row.</summary>
+        Friend Function DataRowOf(rowHandle As Integer) As DataRow
+            If rowHandle = GridControl.NewItemRowHandle Then Return m_NewRow
+            Return RowOf(rowHandle)?.Row
+        End Function
+
         Friend Function ListSourceIndex(rowHandle As Integer) As Integer
             Dim rv = RowOf(rowHandle)
             If rv Is Nothing Then Return -1
@@ -447,29 +514,29 @@ Namespace DevExpress.XtraGrid.Views.Base
         Private Function FieldValue(row As DataRow, listIndex As Integer, column As GridColumn, field As String) As Object
             If row Is Nothing Then Return Nothing
             If HasField(field) Then
-                If row.RowState = DataRowState.Deleted OrElse row.RowState = DataRowState.Detached AndAlso Not row.HasVersion(DataRowVersion.Proposed) Then Return Nothing
+                If row.RowState = DataRowState.Deleted Then Return Nothing
                 Return row(field)
             End If
             If column Is Nothing Then column = Columns.ColumnByFieldName(field)
             If column Is Nothing Then Return Nothing
-            Dim e As New CustomColumnDataEventArgs(column, If(listIndex >= 0, listIndex, Table.Rows.IndexOf(row)))
+            Dim e As New CustomColumnDataEventArgs(column, If(listIndex >= 0 OrElse row.RowState = DataRowState.Detached, listIndex, Table.Rows.IndexOf(row)))
             RaiseEvent CustomUnboundColumnData(Me, e)
             Return e.Value
         End Function
 
         Public Function GetRowCellValue(rowHandle As Integer, fieldName As String) As Object
             EnsureData()
-            Dim rv = RowOf(rowHandle)
-            If rv Is Nothing Then Return Nothing
-            Return FieldValue(rv.Row, -1, Nothing, fieldName)
+            Dim row = DataRowOf(rowHandle)
+            If row Is Nothing Then Return Nothing
+            Return FieldValue(row, -1, Nothing, fieldName)
         End Function
 
         Public Function GetRowCellValue(rowHandle As Integer, column As GridColumn) As Object
             If column Is Nothing Then Return Nothing
             EnsureData()
-            Dim rv = RowOf(rowHandle)
-            If rv Is Nothing Then Return Nothing
-            Return FieldValue(rv.Row, -1, column, column.FieldName)
+            Dim row = DataRowOf(rowHandle)
+            If row Is Nothing Then Return Nothing
+            Return FieldValue(row, -1, column, column.FieldName)
         End Function
 
         Public Function GetListSourceRowCellValue(listSourceRowIndex As Integer, fieldName As String) As Object
@@ -486,21 +553,17 @@ Namespace DevExpress.XtraGrid.Views.Base
         Public Sub SetRowCellValue(rowHandle As Integer, fieldName As String, value As Object)
             EnsureData()
             If m_Data Is Nothing OrElse Not HasField(fieldName) Then Exit Sub
-            Dim row As DataRow
             If rowHandle = GridControl.NewItemRowHandle Then
-                ' The new-item row gets its first value: the row is added to the data.
-                Dim rv = m_Data.AddNew()
-                rv.Row(fieldName) = ConvertTo(value, Table.Columns(fieldName).DataType)
-                rv.EndEdit()
-                RefreshAfterEdit()
+                ' The row being entered takes the value; it joins the data when the grid leaves it.
+                If NewItemIndex < 0 Then Exit Sub
+                NewRow()(fieldName) = ConvertTo(value, Table.Columns(fieldName).DataType)
+                m_NewRowDirty = True
+                Grid?.InvalidateRow(NewItemIndex)
                 Exit Sub
             End If
             Dim r = RowOf(rowHandle)
             If r Is Nothing Then Exit Sub
-            row = r.Row
-            row(fieldName) = ConvertTo(value, Table.Columns(fieldName).DataType)
-            Grid?.InvalidateRow(rowHandle)
-            RefreshAfterEdit()
+            r.Row(fieldName) = ConvertTo(value, Table.Columns(fieldName).DataType)
         End Sub
 
         Public Sub SetRowCellValue(rowHandle As Integer, column As GridColumn, value As Object)
@@ -530,6 +593,12 @@ Namespace DevExpress.XtraGrid.Views.Base
         End Sub
 
         Public Sub DeleteRow(rowHandle As Integer)
+            If rowHandle = GridControl.NewItemRowHandle Then
+                m_NewRow = Nothing
+                m_NewRowDirty = False
+                Grid?.Invalidate()
+                Exit Sub
+            End If
             Dim rv = RowOf(rowHandle)
             If rv Is Nothing Then Exit Sub
             rv.Delete()
@@ -636,40 +705,71 @@ Namespace DevExpress.XtraGrid.Views.Base
         ''' <summary>Called by the grid to format a cell for painting.</summary>
         Friend Sub FormatCell(e As DataGridViewCellFormattingEventArgs)
             Dim g = Grid
-            If g Is Nothing OrElse m_Data Is Nothing OrElse e.RowIndex < 0 OrElse e.RowIndex >= m_Data.Count Then Exit Sub
+            If g Is Nothing OrElse m_Data Is Nothing OrElse e.RowIndex < 0 OrElse e.RowIndex > m_Data.Count Then Exit Sub
             Dim c = GridColumnOf(g, e.ColumnIndex)
             If c Is Nothing Then Exit Sub
+            Dim h = If(e.RowIndex = NewItemIndex, GridControl.NewItemRowHandle, e.RowIndex)
+            If h = e.RowIndex AndAlso e.RowIndex >= m_Data.Count Then Exit Sub
             Dim value = e.Value
-            Dim text = DisplayText(e.RowIndex, c, value)
+            Dim text = DisplayText(h, c, value)
             Dim ap As New AppearanceObject
-            StyleCell(e.RowIndex, c, value, ap)
-            text = CellDrawText(e.RowIndex, c, value, text, ap)
+            StyleCell(h, c, value, ap)
+            text = CellDrawText(h, c, value, text, ap)
             ap.ApplyTo(e.CellStyle)
             e.Value = text
             e.FormattingApplied = True
         End Sub
 
-        Friend Sub UnboundValueNeeded(e As DataGridViewCellValueEventArgs)
+        ''' <summary>The grid asks for a cell's value.</summary>
+        Friend Sub CellValueNeeded(e As DataGridViewCellValueEventArgs)
             Dim c = GridColumnOf(Grid, e.ColumnIndex)
-            Dim rv = RowOf(e.RowIndex)
-            If c Is Nothing OrElse rv Is Nothing Then Exit Sub
-            e.Value = FieldValue(rv.Row, -1, c, c.FieldName)
+            Dim row = DataRowOf(If(e.RowIndex = NewItemIndex, GridControl.NewItemRowHandle, e.RowIndex))
+            If c Is Nothing OrElse row Is Nothing Then Exit Sub
+            e.Value = FieldValue(row, -1, c, c.FieldName)
+        End Sub
+
+        ''' <summary>An edited value is posted: it goes into the row (a value that doesn't fit the field is refused).</summary>
+        Friend Sub CellValuePushed(e As DataGridViewCellValueEventArgs)
+            Dim c = GridColumnOf(Grid, e.ColumnIndex)
+            If c Is Nothing Then Exit Sub
+            Dim h = If(e.RowIndex = NewItemIndex, GridControl.NewItemRowHandle, e.RowIndex)
+            Dim value = e.Value
+            If m_HasPending Then value = m_PendingValue
+            m_HasPending = False
+            Try
+                SetRowCellValue(h, c.FieldName, value)
+                Grid.Rows(e.RowIndex).ErrorText = ""
+            Catch ex As Exception When TypeOf ex Is ArgumentException OrElse TypeOf ex Is FormatException OrElse TypeOf ex Is InvalidCastException
+                Grid.Rows(e.RowIndex).ErrorText = ex.Message
+            End Try
         End Sub
 
         Friend Sub EditorShown(editingControl As Control)
+            m_Editing = True
+            m_EditStartText = editingControl.Text
+            ' The editor answers to the grid's name while it is the form's active control, as the grid's own does.
+            editingControl.Name = GridControl.Name
             m_ActiveEditor = New DevExpress.XtraEditors.BaseEdit()
             Dim box = TryCast(editingControl, DevExpress.XtraEditors.TextBoxMaskBox)
-            If box IsNot Nothing Then box.OwnerEdit = m_ActiveEditor
+            If box IsNot Nothing Then
+                box.OwnerEdit = m_ActiveEditor
+            ElseIf Not m_HookedEditors.Contains(editingControl) Then
+                ' A grid that makes its own editing control: its keys are passed on the same way.
+                m_HookedEditors.Add(editingControl)
+                AddHandler editingControl.KeyDown, Sub(s, ke) If m_Editing AndAlso Not ke.Handled Then m_ActiveEditor?.RaiseEditorKeyDown(ke)
+            End If
             RaiseEvent ShownEditor(Me, EventArgs.Empty)
         End Sub
 
         Friend Sub EditorClosed()
+            m_Editing = False
             m_ActiveEditor = Nothing
             RefreshAfterEdit()
         End Sub
 
         ''' <summary>Called when an edited value is about to be committed: ValidatingEditor may change or refuse it.</summary>
         Friend Sub ValidateEdit(e As DataGridViewCellValidatingEventArgs)
+            If Not m_Editing OrElse Convert.ToString(e.FormattedValue) = m_EditStartText Then Exit Sub
             Dim args As New BaseContainerValidateEditorEventArgs(e.FormattedValue)
             RaiseEvent ValidatingEditor(Me, args)
             If Not args.Valid Then
@@ -685,8 +785,8 @@ Namespace DevExpress.XtraGrid.Views.Base
         Friend Sub ParseEdit(e As DataGridViewCellParsingEventArgs)
             If Not m_HasPending Then Exit Sub
             m_HasPending = False
-            e.Value = ConvertTo(m_PendingValue, e.DesiredType)
-            e.ParsingApplied = Not (TypeOf e.Value Is String AndAlso e.DesiredType IsNot GetType(String) AndAlso e.DesiredType IsNot GetType(Object))
+            e.Value = m_PendingValue
+            e.ParsingApplied = True
         End Sub
 
         Friend Sub RaisePrintInitialize(ps As DevExpress.XtraPrinting.PrintingSystemBase)
