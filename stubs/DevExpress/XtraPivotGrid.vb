@@ -297,6 +297,7 @@ Namespace DevExpress.XtraPivotGrid
                     Next
                 End If
 
+                If m_Grid.Columns.Count = 0 Then Exit Sub
                 Dim addLine = Sub(rowValues As Object(), lineRows As List(Of DataRow), grand As Boolean)
                                   Dim cells(m_Grid.Columns.Count - 1) As PivotCell
                                   Dim values(m_Grid.Columns.Count - 1) As Object
