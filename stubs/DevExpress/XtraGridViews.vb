@@ -139,9 +139,12 @@ Namespace DevExpress.XtraGrid.Views.Base
                 m_SortField = ""
                 If Columns.Count = 0 Then PopulateColumns()
             End If
+            Dim oldHandle = m_FocusedHandle
             m_FocusedHandle = If(m_Data IsNot Nothing AndAlso m_Data.Count > 0, 0, GridControl.InvalidRowHandle)
             m_LayoutDirty = True
             EnsureLayout()
+            ' New data moves the focus to its first row (or to none), as the grid reports.
+            If m_FocusedHandle <> oldHandle Then RaiseEvent FocusedRowChanged(Me, New FocusedRowChangedEventArgs(oldHandle, m_FocusedHandle))
         End Sub
 
         Private Shared Function ResolveSource(src As Object) As DataView
