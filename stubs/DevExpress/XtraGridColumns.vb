@@ -185,14 +185,7 @@ Namespace DevExpress.XtraGrid.Columns
             Return Nothing
         End Function
 
-        Public Function ColumnByName(name As String) As GridColumn
-            For Each c In m_Items
-                If String.Equals(c.Name, name, StringComparison.OrdinalIgnoreCase) Then Return c
-            Next
-            Return Nothing
-        End Function
-
-        Public Function Add(column As GridColumn) As GridColumn
+        Friend Function Add(column As GridColumn) As GridColumn
             column.View = m_View
             If column.Visible AndAlso column.VisibleIndex < 0 Then column.VisibleIndex = NextVisibleIndex()
             m_Items.Add(column)
@@ -212,7 +205,7 @@ Namespace DevExpress.XtraGrid.Columns
             m_View?.LayoutChanged()
         End Sub
 
-        Public Function IndexOf(column As GridColumn) As Integer
+        Friend Function IndexOf(column As GridColumn) As Integer
             Return m_Items.IndexOf(column)
         End Function
 

@@ -159,7 +159,7 @@ Namespace DevExpress.XtraGrid.Views.Base
         End Function
 
         ''' <summary>Makes one column per field of the data, as the grid does for a view without columns.</summary>
-        Public Sub PopulateColumns()
+        Friend Sub PopulateColumns()
             If Table Is Nothing Then Exit Sub
             Dim i As Integer = 0
             For Each dc As DataColumn In Table.Columns

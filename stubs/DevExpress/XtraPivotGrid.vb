@@ -76,21 +76,10 @@ Namespace DevExpress.XtraPivotGrid
             Owner?.LayoutFields()
         End Sub
 
-        Public Shadows Sub Add(field As PivotGridField)
-            MyBase.Add(field)
-            Owner?.LayoutFields()
-        End Sub
-
         Public Shadows Sub Clear()
             MyBase.Clear()
             Owner?.LayoutFields()
         End Sub
-
-        Default Public Shadows ReadOnly Property Item(index As Integer) As PivotGridField
-            Get
-                Return MyBase.Item(index)
-            End Get
-        End Property
 
         Default Public Shadows ReadOnly Property Item(fieldName As String) As PivotGridField
             Get
