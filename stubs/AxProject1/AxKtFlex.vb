@@ -62,6 +62,9 @@ Namespace AxProject1
         Private m_Editing As Boolean
         Private m_Syncing As Integer
         Private m_Moving As Boolean
+        Private m_Committing As Boolean
+        Private m_Entered As Boolean
+        Private m_RaisingLostFocus As Boolean
 
         Private WithEvents View As KtGridView
         Private WithEvents Editor As KtEditor
@@ -401,7 +404,12 @@ Namespace AxProject1
             m_CtlText = text
             If m_Row < m_Cells.Count AndAlso m_Col < m_Cols Then TextMatrix(m_Row, m_Col) = text
             m_Valid = True
-            RaiseEvent KtValidate(Me, EventArgs.Empty)
+            m_Committing = True
+            Try
+                RaiseEvent KtValidate(Me, EventArgs.Empty)
+            Finally
+                m_Committing = False
+            End Try
             If Not m_Valid Then
                 If m_Editing Then
                     Editor.Text = m_CtlText
@@ -661,10 +669,34 @@ Namespace AxProject1
             If m_Editing Then Editor.Focus() Else View.Focus()
         End Sub
 
+        Protected Overrides Sub OnEnter(ByVal e As EventArgs)
+            MyBase.OnEnter(e)
+            m_Entered = True
+        End Sub
+
+        ''' <summary>Focus leaving the grid commits an open edit (KtValidate) and raises LostFocus.</summary>
         Protected Overrides Sub OnLeave(ByVal e As EventArgs)
             MyBase.OnLeave(e)
-            If m_Editing Then CloseEditor()
-            OnLostFocus(e)
+            If m_Committing Then Return
+            If m_Editing Then
+                CommitEdit()
+                If m_Editing Then CloseEditor()
+            End If
+            If m_Entered Then
+                m_Entered = False
+                m_RaisingLostFocus = True
+                Try
+                    OnLostFocus(e)
+                Finally
+                    m_RaisingLostFocus = False
+                End Try
+            End If
+        End Sub
+
+        ' The control's own window only hands focus on to the view or the editor; its losing focus
+        ' then is no LostFocus of the grid.
+        Protected Overrides Sub OnLostFocus(ByVal e As EventArgs)
+            If m_RaisingLostFocus Then MyBase.OnLostFocus(e)
         End Sub
 #End Region
 
