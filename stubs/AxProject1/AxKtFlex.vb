@@ -744,11 +744,11 @@ Namespace AxProject1
                 If View.ColumnCount <> cols Then
                     If cols = 0 Then View.RowCount = 0
                     View.ColumnCount = cols
+                    For c As Integer = 0 To cols - 1
+                        View.Columns(c).SortMode = DataGridViewColumnSortMode.NotSortable
+                        ApplyColumn(c)
+                    Next
                 End If
-                For c As Integer = 0 To cols - 1
-                    View.Columns(c).SortMode = DataGridViewColumnSortMode.NotSortable
-                    ApplyColumn(c)
-                Next
                 Dim was As Integer = View.RowCount
                 If rows > was Then
                     View.Rows.Add(rows - was)

@@ -41,8 +41,19 @@ Namespace CrystalDecisions.Windows.Forms
             Set(ByVal value As Object)
                 m_Source = value
                 Dim doc As ReportDocument = TryCast(value, ReportDocument)
-                m_Pages = If(doc Is Nothing, New List(Of List(Of ReportLine)), ReportText.Paginate(doc.Render(), ReportText.LinesPerPage))
-                m_Status.Text = If(doc Is Nothing, "", doc.Title & " - " & m_Pages.Count & " page(s)")
+                m_Pages = New List(Of List(Of ReportLine))
+                m_Status.Text = ""
+                If doc IsNot Nothing Then
+                    Try
+                        m_Pages = ReportText.Paginate(doc.Render(), ReportText.LinesPerPage)
+                        m_Status.Text = doc.Title & " - " & m_Pages.Count & " page(s)"
+                    Catch ex As Exception
+                        ' A report that cannot be rendered shows why, as the viewer would.
+                        m_Pages.Add(New List(Of ReportLine) From {New ReportLine("The report cannot be shown.", ReportLineKind.Title),
+                                                                  New ReportLine(ex.Message, ReportLineKind.Text)})
+                        m_Status.Text = "Error"
+                    End Try
+                End If
                 m_Canvas.AutoScrollMinSize = New Size(PageWidth + 2 * Gap, m_Pages.Count * (PageHeight + Gap) + Gap)
                 m_Canvas.Invalidate()
             End Set
