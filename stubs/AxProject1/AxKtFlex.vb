@@ -633,8 +633,10 @@ Namespace AxProject1
             OpenEditor(e.KeyChar.ToString(), False)
         End Sub
 
+        ' While a cell is being edited the editing keys (Delete, Backspace, arrows, characters) stay
+        ' the editor's; the function keys still reach the form (F3 searches with CtlText, F2 pastes).
         Private Sub Editor_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Editor.KeyDown
-            RaiseKeyDown(e.KeyData)
+            If e.KeyCode >= Keys.F1 AndAlso e.KeyCode <= Keys.F24 Then RaiseKeyDown(e.KeyData)
         End Sub
 
         Private Sub Editor_KeyUp(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Editor.KeyUp
