@@ -14,7 +14,7 @@ Public Class SampleItemList
     Dim mousex As Integer
     Dim mousey As Integer
     Dim Opt As String
-    Dim Csrdatafn As New ClassProductlistfn
+    Dim Csrdatafn As New ClassProductFn
     Dim Listdt As New DataTable
     ''' <summary>
     ''' Dt holds the checked entries built by Clearflex. Cusmas_Load and Load_Details declare their
