@@ -16,6 +16,7 @@ using AllaNia.Core.Models;
 using AllaNia.Core.Services;
 using AllaNia.Core.UserControls;
 using AllaNia.Exam;
+using AllaNia.Exam.Models;
 using AllaNia.HomePage;
 using AllaNia.Presentation;
 using AllaNia.UserControls;
@@ -762,10 +763,16 @@ namespace AllaNia
 
         #region Exams and presentations
 
+        /// <summary>
+        /// Exams are kept per book: Exams.txt lists them and each exam's questions are in its own file.
+        /// </summary>
         private void OpenExams()
         {
             try
             {
+                ExamManager.ExamMainFolder = CommonService.Paths.BaseBookDirectory + "Exams\\";
+                ExamManager.ExamDataFile = ExamManager.ExamMainFolder + "Exams.txt";
+                Directory.CreateDirectory(ExamManager.ExamMainFolder);
                 new Selector(_book.BookQuestions, _book.BookInfo.ClassName) { Owner = this }.ShowDialog();
             }
             catch (Exception ex)

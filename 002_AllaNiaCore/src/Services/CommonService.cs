@@ -1,17 +1,10 @@
 using System;
 using System.Globalization;
 using System.IO;
-using System.Linq;
 using System.Net.NetworkInformation;
-using System.Runtime.InteropServices;
-using System.ServiceModel;
-using System.Text;
-using System.Windows;
-using System.Windows.Threading;
 using AllaNia.Core.Enums;
 using AllaNia.Core.Models;
 using AllaNia.Core.PublService;
-using AllaNia.Core.UserControls;
 
 namespace AllaNia.Core.Services
 {
@@ -19,7 +12,7 @@ namespace AllaNia.Core.Services
     /// State and helpers shared by every screen of the book program: the open book's folders, the
     /// embedded resource sets, the signed-in user and the message windows.
     /// </summary>
-    public static class CommonService
+    public static partial class CommonService
     {
         public static BookModes BookMode = BookModes.Normal;
         public static PageDisplayType PageDisplayType = PageDisplayType.Single;
@@ -63,25 +56,6 @@ namespace AllaNia.Core.Services
             public const string FlashCardResource = "AllaNia.Resources.FlashCardResource";
         }
 
-        public static MessageBoxResult ShowMessage(string message, string title = "", string messageCode = "",
-            MessageBoxButton button = MessageBoxButton.OK, MessageBoxImage icon = MessageBoxImage.None)
-        {
-            var window = new Message(message, title, messageCode, button, icon, MessageBoxResult.None);
-            window.ShowDialog();
-            return window.MessageResult;
-        }
-
-        public static MessageBoxResult ShowMessage(string message, string title, MessageBoxButton button, MessageBoxImage icon)
-        {
-            return ShowMessage(message, title, "", button, icon);
-        }
-
-        public static MessageBoxResult ShowError(string message, string title, string messageCode = "",
-            MessageBoxButton button = MessageBoxButton.OK, MessageBoxImage icon = MessageBoxImage.Hand)
-        {
-            return ShowMessage(message, title, messageCode, button, icon);
-        }
-
         /// <summary>
         /// Book pages, covers and media are stored in the publisher's encoded form; decoding them is
         /// not part of this program, so every caller ends in its own error path.
@@ -104,14 +78,6 @@ namespace AllaNia.Core.Services
             return Guid.NewGuid().ToString(withDashes ? "D" : "N");
         }
 
-        /// <summary>
-        /// Lets the dispatcher handle what is queued so far, such as a loading screen's first paint.
-        /// </summary>
-        public static void DoEvents()
-        {
-            Application.Current?.Dispatcher.Invoke(DispatcherPriority.Background, new Action(delegate { }));
-        }
-
         public static bool IsOnline()
         {
             return NetworkInterface.GetIsNetworkAvailable();
@@ -121,39 +87,5 @@ namespace AllaNia.Core.Services
         {
             return double.Parse(value.Replace(',', '.'), CultureInfo.InvariantCulture);
         }
-
-        /// <summary>
-        /// Signs the user in at the publisher's service. Returns "" on success, otherwise the reason.
-        /// </summary>
-        public static string VerifyUser(string mail, string password)
-        {
-            try
-            {
-                var client = new VideoSolutionClient(new BasicHttpBinding(), new EndpointAddress(SettingService.PublServiceUrl));
-                var result = client.Login(mail, password);
-                return result == null ? "Kullanıcı adı veya parola hatalı." : "";
-            }
-            catch (Exception ex)
-            {
-                return ex.Message;
-            }
-        }
-
-        /// <summary>
-        /// Serial number of the volume the program runs from; user.inf is bound to it.
-        /// </summary>
-        public static string GetExeDriveSerialNumber()
-        {
-            var root = Path.GetPathRoot(Paths.ExeDirectory);
-            uint serial;
-            if (!GetVolumeInformation(root, null, 0, out serial, out _, out _, null, 0))
-                return "";
-            return serial.ToString("X8");
-        }
-
-        [DllImport("kernel32.dll", CharSet = CharSet.Unicode, SetLastError = true)]
-        private static extern bool GetVolumeInformation(string rootPathName, StringBuilder volumeNameBuffer,
-            int volumeNameSize, out uint volumeSerialNumber, out uint maximumComponentLength, out uint fileSystemFlags,
-            StringBuilder fileSystemNameBuffer, int fileSystemNameSize);
     }
 }

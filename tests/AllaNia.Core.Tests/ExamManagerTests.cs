@@ -1,0 +1,35 @@
+using System;
+using System.IO;
+using System.Linq;
+using System.Text;
+using AllaNia.Exam.Models;
+using Xunit;
+
+namespace AllaNia.Core.Tests
+{
+    public class ExamManagerTests
+    {
+        [Fact]
+        public void ExamFileKeepsTheExamsAndTheirQuestions()
+        {
+            var folder = Path.Combine(Path.GetTempPath(), "allania-exams-" + Guid.NewGuid().ToString("N")) + Path.DirectorySeparatorChar;
+            Directory.CreateDirectory(folder);
+            ExamManager.ExamMainFolder = folder;
+            ExamManager.ExamDataFile = folder + "Exams.txt";
+            ExamManager.Exams.Clear();
+
+            var first = ExamManager.AddExam("Deneme 1", "5. Sınıf");
+            var second = ExamManager.AddExam("Deneme 2", "5. Sınıf");
+            File.WriteAllLines(folder + second.ExamFile, new[] { "1;42;300;120;B", "2;43;300;140;D" }, Encoding.Default);
+            ExamManager.DeleteExam(first.Id);
+
+            ExamManager.LoadExams();
+            var questions = ExamManager.GetSinavinSorulari(ExamManager.Exams.Single(x => x.Id == second.Id));
+
+            Assert.Equal(new[] { "DENEME 1", "DENEME 2" }, ExamManager.Exams.Select(x => x.ExamName));
+            Assert.Equal(new[] { false, true }, ExamManager.Exams.Select(x => x.IsActive));
+            Assert.Equal(new[] { 42, 43 }, questions.Select(x => x.QuestionId));
+            Assert.Equal("D", questions[1].Answer);
+        }
+    }
+}
