@@ -275,6 +275,12 @@ namespace AllaNia
             _toolBox.btnAboutAndHelp.Click += (s, e) => ShowOver(new AboutAndHelp());
             _toolBox.btnEtkinlikler.Click += (s, e) => OpenPageActivities();
             _toolBox.btnSubBoxActivity.Click += (s, e) => OpenPageActivities();
+            _toolBox.btnSubBoxPages.Click += (s, e) => OpenContents();
+            _toolBox.btnSubBoxCrop.Click += (s, e) => CropPage();
+            _toolBox.btnSubBoxZoomIn.Click += (s, e) => Zoom(boardScale.ScaleX * 1.2);
+            _toolBox.btnSubBoxZoomOut.Click += (s, e) => Zoom(boardScale.ScaleX / 1.2);
+            _toolBox.btnSubBoxFitToPage.Click += (s, e) => Zoom(1);
+            _toolBox.btnSubBoxMinimize.Click += (s, e) => WindowState = WindowState.Minimized;
         }
 
         private void SetEditingMode(InkCanvasEditingMode mode)
@@ -422,7 +428,7 @@ namespace AllaNia
                     continue;
                 }
                 var placed = new PlacedElement(source, source.YPosition * ratio, source.XPosition * ratio);
-                placed.IconClicked += (s, top, left) => OpenSource(((PlacedElement)s).ElementTag);
+                placed.IconClicked += (s, top, left) => OpenSource(((PlacedElement)s).ElementTag, (PlacedElement)s);
                 PlaceOnPage(placed, source.XPosition * ratio, source.YPosition * ratio);
             }
 
@@ -527,9 +533,10 @@ namespace AllaNia
         }
 
         /// <summary>
-        /// Opens what a placed icon stands for: a game by its type, otherwise the media its icon names.
+        /// Opens what a placed icon stands for: a game by its type, otherwise the media its icon
+        /// names. An image opened from a page icon is shown beside the icon.
         /// </summary>
-        private void OpenSource(ActivitySource source)
+        private void OpenSource(ActivitySource source, PlacedElement placed = null)
         {
             try
             {
@@ -592,6 +599,10 @@ namespace AllaNia
                         var poster = new Poster(source.Content);
                         poster.PosterClosedEventHandler += CloseOver;
                         ShowOver(poster);
+                        break;
+                    case Enums.Icon.Image when placed != null:
+                        PlaceOnPage(new Gesture(BookFile(@"Book\Images\GestureImages\", source.Content + ".jpg"), placed),
+                            InkCanvas.GetLeft(placed) + placed.ActualWidth, InkCanvas.GetTop(placed));
                         break;
                     case Enums.Icon.Image:
                         var image = new InfoImage(BookFile(@"Book\Images\GestureImages\", source.Content + ".jpg"));
@@ -710,9 +721,15 @@ namespace AllaNia
 
         /// <summary>
         /// Blank pages cover the book page; each keeps its own ink, saved as .isf in the temp folder.
+        /// Over an activity the note pages open in their own window.
         /// </summary>
         private void OpenBlankPage()
         {
+            if (CommonService.ActivityIsShowing)
+            {
+                new NotePage { Owner = this }.Show();
+                return;
+            }
             if (_blankPage != null)
                 return;
             CommonService.EmptyPageIsOpen = true;
