@@ -14,6 +14,14 @@ namespace AllaNia.Core.Services
         /// Address of the publisher's IVideoCozum service; this machine, since the real host can't be had.
         /// </summary>
         public static string PublServiceUrl = "http://127.0.0.1:8733/VideoCozum.svc";
+        /// <summary>
+        /// Where the publisher's book list (Service/YayinEvi) is asked for; this machine.
+        /// </summary>
+        public static string PublisherWebUrl = "https://127.0.0.1/";
+        /// <summary>
+        /// Where books are downloaded from (Service/KitapIndir); this machine.
+        /// </summary>
+        public static string DownloadWebUrl = "https://127.0.0.1/";
 
         /// <summary>
         /// Reads the "Name=Value" lines of Settings.ini; unknown names and bad values are skipped.

@@ -1410,7 +1410,7 @@ namespace AllaNia.Library
 
                 using (WebClient wc = new WebClient())
                 {
-                    string result = wc.DownloadString(("https://publisher.example/Service/YayinEvi?guid=" + Uri.EscapeDataString(publisherGuid ?? "")));
+                    string result = wc.DownloadString((SettingService.PublisherWebUrl + "Service/YayinEvi?guid=" + Uri.EscapeDataString(publisherGuid ?? "")));
 
                     var response = (Jauab)JsonConvert.DeserializeObject(result, typeof(Jauab));
 

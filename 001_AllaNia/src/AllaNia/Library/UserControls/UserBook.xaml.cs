@@ -117,7 +117,7 @@ namespace AllaNia.Library.UserControls
                     ? videoIcerigiIndir + "&konunlatimVideoCozummu=0"
                     : videoIcerigiIndir + "&konunlatimVideoCozummu=1";
 
-                var downUrl = CheckHttpsUrl("https://fenlavia.example/Service/KitapIndir"
+                var downUrl = CheckHttpsUrl(SettingService.DownloadWebUrl + "Service/KitapIndir"
                     + "?token=" + kulSifre + "&kid=" + DocumentInfo.BaseDocument.BookContent.BookGuid
                     + konunlatimVideoIcerigiIndir);
 
