@@ -101,13 +101,17 @@ namespace AllaNia
         #region Book
 
         /// <summary>
-        /// Reads the book's data from the embedded JsonResource. Without it the book can't be shown,
-        /// and the library opens again.
+        /// Reads the book's data from the embedded JsonResource. Without it, or once the licence
+        /// has run out (AppSettingsModel.ExpireDateTime), the book can't be shown and the library
+        /// opens again.
         /// </summary>
         private bool LoadBook()
         {
             try
             {
+                if (DateTime.Now > AppSettingsModel.ExpireDateTime)
+                    throw new Exception("Lisans süresi dolmuştur.");
+
                 _book = new BookModel(CommonService.Paths.BaseBookDirectory);
                 var rm = new ResourceManager(CommonService.Resources.JsonResource, Assembly.GetExecutingAssembly());
                 if (!_book.LoadBook(rm.GetObject("Main.json") as byte[], rm.GetObject("units.json") as byte[],
