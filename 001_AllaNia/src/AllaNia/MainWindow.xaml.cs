@@ -16,6 +16,7 @@ using AllaNia.Core.Models;
 using AllaNia.Core.Services;
 using AllaNia.Core.UserControls;
 using AllaNia.Exam;
+using AllaNia.Exam.Models;
 using AllaNia.HomePage;
 using AllaNia.Presentation;
 using AllaNia.UserControls;
@@ -100,13 +101,17 @@ namespace AllaNia
         #region Book
 
         /// <summary>
-        /// Reads the book's data from the embedded JsonResource. Without it the book can't be shown,
-        /// and the library opens again.
+        /// Reads the book's data from the embedded JsonResource. Without it, or once the licence
+        /// has run out (AppSettingsModel.ExpireDateTime), the book can't be shown and the library
+        /// opens again.
         /// </summary>
         private bool LoadBook()
         {
             try
             {
+                if (DateTime.Now > AppSettingsModel.ExpireDateTime)
+                    throw new Exception("Lisans süresi dolmuştur.");
+
                 _book = new BookModel(CommonService.Paths.BaseBookDirectory);
                 var rm = new ResourceManager(CommonService.Resources.JsonResource, Assembly.GetExecutingAssembly());
                 if (!_book.LoadBook(rm.GetObject("Main.json") as byte[], rm.GetObject("units.json") as byte[],
@@ -274,6 +279,12 @@ namespace AllaNia
             _toolBox.btnAboutAndHelp.Click += (s, e) => ShowOver(new AboutAndHelp());
             _toolBox.btnEtkinlikler.Click += (s, e) => OpenPageActivities();
             _toolBox.btnSubBoxActivity.Click += (s, e) => OpenPageActivities();
+            _toolBox.btnSubBoxPages.Click += (s, e) => OpenContents();
+            _toolBox.btnSubBoxCrop.Click += (s, e) => CropPage();
+            _toolBox.btnSubBoxZoomIn.Click += (s, e) => Zoom(boardScale.ScaleX * 1.2);
+            _toolBox.btnSubBoxZoomOut.Click += (s, e) => Zoom(boardScale.ScaleX / 1.2);
+            _toolBox.btnSubBoxFitToPage.Click += (s, e) => Zoom(1);
+            _toolBox.btnSubBoxMinimize.Click += (s, e) => WindowState = WindowState.Minimized;
         }
 
         private void SetEditingMode(InkCanvasEditingMode mode)
@@ -421,7 +432,7 @@ namespace AllaNia
                     continue;
                 }
                 var placed = new PlacedElement(source, source.YPosition * ratio, source.XPosition * ratio);
-                placed.IconClicked += (s, top, left) => OpenSource(((PlacedElement)s).ElementTag);
+                placed.IconClicked += (s, top, left) => OpenSource(((PlacedElement)s).ElementTag, (PlacedElement)s);
                 PlaceOnPage(placed, source.XPosition * ratio, source.YPosition * ratio);
             }
 
@@ -526,9 +537,10 @@ namespace AllaNia
         }
 
         /// <summary>
-        /// Opens what a placed icon stands for: a game by its type, otherwise the media its icon names.
+        /// Opens what a placed icon stands for: a game by its type, otherwise the media its icon
+        /// names. An image opened from a page icon is shown beside the icon.
         /// </summary>
-        private void OpenSource(ActivitySource source)
+        private void OpenSource(ActivitySource source, PlacedElement placed = null)
         {
             try
             {
@@ -591,6 +603,10 @@ namespace AllaNia
                         var poster = new Poster(source.Content);
                         poster.PosterClosedEventHandler += CloseOver;
                         ShowOver(poster);
+                        break;
+                    case Enums.Icon.Image when placed != null:
+                        PlaceOnPage(new Gesture(BookFile(@"Book\Images\GestureImages\", source.Content + ".jpg"), placed),
+                            InkCanvas.GetLeft(placed) + placed.ActualWidth, InkCanvas.GetTop(placed));
                         break;
                     case Enums.Icon.Image:
                         var image = new InfoImage(BookFile(@"Book\Images\GestureImages\", source.Content + ".jpg"));
@@ -709,9 +725,15 @@ namespace AllaNia
 
         /// <summary>
         /// Blank pages cover the book page; each keeps its own ink, saved as .isf in the temp folder.
+        /// Over an activity the note pages open in their own window.
         /// </summary>
         private void OpenBlankPage()
         {
+            if (CommonService.ActivityIsShowing)
+            {
+                new NotePage { Owner = this }.Show();
+                return;
+            }
             if (_blankPage != null)
                 return;
             CommonService.EmptyPageIsOpen = true;
@@ -762,10 +784,16 @@ namespace AllaNia
 
         #region Exams and presentations
 
+        /// <summary>
+        /// Exams are kept per book: Exams.txt lists them and each exam's questions are in its own file.
+        /// </summary>
         private void OpenExams()
         {
             try
             {
+                ExamManager.ExamMainFolder = CommonService.Paths.BaseBookDirectory + "Exams\\";
+                ExamManager.ExamDataFile = ExamManager.ExamMainFolder + "Exams.txt";
+                Directory.CreateDirectory(ExamManager.ExamMainFolder);
                 new Selector(_book.BookQuestions, _book.BookInfo.ClassName) { Owner = this }.ShowDialog();
             }
             catch (Exception ex)
