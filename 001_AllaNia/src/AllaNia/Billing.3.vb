@@ -14,7 +14,7 @@ Namespace allaNia
 Partial Public Class Billing
     Inherits System.Windows.Forms.Form
 
-    Dim LtTier%, LtCtyp%, Lttyp%
+    Dim LtTier%
     Private Sub KtFlex1_KeyDownEvent(ByVal sender As Object, ByVal e As AxProject1.__KtFlex_KeyDownEvent) Handles KtFlex1.KeyDownEvent
         ' Captured before any row change, because the Delete branch can move Row before calling
         ' RemoveItem.

@@ -36,6 +36,8 @@ Partial Public Class RFP
     Private Tstock As Double
     Private TUstock As Double
     Dim ListDt As New DataTable
+    Dim m_qPro As String
+    Dim m_qRow As Integer
     ''' <summary>
     ''' This writer stays Nothing until it is opened, so any write through it needs an open writer
     ''' first.
