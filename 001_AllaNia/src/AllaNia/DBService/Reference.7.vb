@@ -126,6 +126,11 @@ Namespace Flexsg
         General = 9
     End Enum
     
+    Public Enum AlignmentSettings As Integer
+        
+        flexAlignLeftCenter = 1
+    End Enum
+    
 End Namespace
 
 Namespace allaNia.DBService
