@@ -20,6 +20,17 @@ Partial Public Class Indent
     Dim RctData As ClassReord
     Dim RctdataFn As ClassReordFn
     Dim Dt As DataTable
+    Dim Supdata As New ClassAcmas
+    Dim SupdataFn As New ClassAcmasFn
+    Dim Brdata As New ClassBrmas
+    Dim BrdataFn As New ClassBrmasFn
+    Dim Comdata As New ClassCompany
+    Dim Comdatafn As New ClassCompanyFn
+    Dim Catdata As New ClassProcat
+    Dim Catdatafn As New ClassProcatFn
+    Dim Gendata As New ClassGeneric
+    Dim Gendatafn As New ClassGenericFn
+    Dim Fromgrid As Boolean
 
     ''' <summary>
     ''' Shows the pending-orders list in place of the entry screen. The top panel, bottom panel and
