@@ -99,13 +99,8 @@ Partial Class BRJVMCRXgrid
     Private Esc As Boolean
     Private sSrchFlg As String
     Private Editing As Boolean
-    Dim Brdata As ClassBrmas
-    Dim BrdataFn As ClassBrmasFn
-    Dim AcdataFn As ClassAcmasFn
     Dim RctData As ClassRctVou
     Dim RctDataFn As ClassRctVouFn
-    Dim Profitdata As ClassPrmas
-    Dim ProfitDataFn As ClassPrmasFn
     Dim Repdata As ClassSalesMan
     Dim Repdatafn As ClassSalesManFn
 

@@ -252,7 +252,7 @@ ValidateValue:
     ''' A blank representative code is accepted. An unknown one cancels validation and keeps focus
     ''' in TxtRc.
     ''' </summary>
-    Private Sub TxtRc_Validating(sender As Object, e As ComponentModel.CancelEventArgs) Handles TxtRc.Validating
+    Private Sub TxtRc_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles TxtRc.Validating
         If Trim(TxtRc.Text) = "" Then
         Else
 
