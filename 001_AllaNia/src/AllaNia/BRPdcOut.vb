@@ -2,6 +2,9 @@ Namespace allaNia
 Partial Public Class BRPdcOut
     Inherits System.Windows.Forms.Form
 
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents Txtvou As System.Windows.Forms.TextBox
