@@ -413,5 +413,56 @@ Nxt:
         Calc_Coltotal()
     End Sub
 
+    Private Sub TxtCode_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+
+        Dim CshBal As Double = 0
+        Try
+            If CmdExit.Focused = True Or BtnHeaderClose.Focused = True Then Exit Sub
+            If Len(Trim(TxtCode.Text)) = 0 Then : e.Cancel = True : Exit Sub : End If
+            AcdataFn.GetAcmas(Trim(TxtCode.Text), Acdata, DbService1)
+            If Acdata.AcExists = False Then : e.Cancel = True : Exit Sub : End If
+            ' Cash and bank Account Selected
+            If Acdata.Actyp <> "1" Then : e.Cancel = True : Exit Sub : End If
+            LblCabank.Text = Acdata.Acnm
+            TxtCode.Tag = Acdata.Acid
+            KtFlex1.Refresh()
+            If ChkBalanc.Checked = True Then
+                CshBal = DbService1.fDGetbalance(m_Constring, Trim(TxtCode.Text), Format(dtpdt.Value, "yyyy-MM-dd"), TxtBc.Text, "DB_USER_PLACEHOLDER", "DB_PASSWORD_PLACEHOLDER")
+                LblCashbal.Text = Trim(TransformN(Math.Abs(CshBal), 13, m_IDecpos, True, "")) & IIf(CshBal < 0, " Cr", " Dr")
+            End If
+
+        Catch : End Try
+    End Sub
+
+    Private Sub TxtBc_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+
+        Try
+            If CmdExit.Focused = True Or BtnHeaderClose.Focused = True Then Exit Sub
+            If Len(Trim(TxtBc.Text)) = 0 Then : e.Cancel = True : Exit Sub : End If
+            BrdataFn.GetBrmas(Trim(TxtBc.Text), Brdata, DbService1)
+            If Brdata.BrExists = False Then : e.Cancel = True : Exit Sub : End If
+            LblBc.Text = Brdata.Brnm
+            TxtBc.Tag = Brdata.Brid
+        Catch : End Try
+
+    End Sub
+
+    Private Sub ClearColgrid()
+        Try
+            RtcColDt = New DataTable
+            RtcColDt.Clear()
+
+            RtcColDt.Columns.Add(New DataColumn("Billno", GetType(String)))
+            RtcColDt.Columns.Add(New DataColumn("Billdt", GetType(String)))
+            RtcColDt.Columns.Add(New DataColumn("Billamt", GetType(Double)))
+            RtcColDt.Columns.Add(New DataColumn("Adjamt", GetType(Double)))
+            RtcColDt.Columns.Add(New DataColumn("Disamt", GetType(Double)))
+            RtcColDt.Columns.Add(New DataColumn("bc", GetType(String)))
+            RtcColDt.Columns.Add(New DataColumn("acid", GetType(String)))
+            RtcColDt.Columns.Add(New DataColumn("brid", GetType(String)))
+
+        Catch : End Try
+    End Sub
+
 End Class
 End Namespace
