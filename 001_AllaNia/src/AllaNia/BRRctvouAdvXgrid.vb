@@ -61,41 +61,38 @@ Partial Public Class BRRctvouAdvXgrid
     ''' A class-level Dim is Private and kept per instance, unlike the Shared field below.
     ''' </summary>
     Dim drag As Boolean
-    ''' <summary>
-    ''' Reference fields start as Nothing, so each table must be assigned before its rows are read.
-    ''' </summary>
-    Dim EditDt As DataTable
+    Dim EditDt As New DataTable
     Dim mousex As Integer
     ''' <summary>
     ''' Shared, so one value is held by the class and seen by every open instance of this form;
     ''' creating a new instance does not reset it.
     ''' </summary>
     Public Shared i As Integer
-    Dim RtcOUtdt As DataTable
+    Dim RtcOUtdt As New DataTable
     Dim mousey As Integer
     Dim Clb As Double
     Dim LastCol, Billrow, Crow, Ccol As Integer
     Dim Esc As Boolean
     Dim sSrchFlg As String
     Dim Editing As Boolean
-    Dim Acdata As ClassAcmas
-    Dim Brdata As ClassBrmas
-    Dim BrdataFn As ClassBrmasFn
-    Dim AcdataFn As ClassAcmasFn
-    Dim RctData As ClassRctVou
-    Dim RctDataFn As ClassRctVouFn
-    Dim Profitdata As ClassPrmas
-    Dim ProfitDataFn As ClassPrmasFn
-    Dim Repdata As ClassSalesMan
-    Dim Repdatafn As ClassSalesManFn
+    Dim Acdata As New ClassAcmas
+    Dim Brdata As New ClassBrmas
+    Dim BrdataFn As New ClassBrmasFn
+    Dim AcdataFn As New ClassAcmasFn
+    Dim RctData As New ClassRctVou
+    Dim RctDataFn As New ClassRctVouFn
+    Dim Profitdata As New ClassPrmas
+    Dim ProfitDataFn As New ClassPrmasFn
+    Dim Repdata As New ClassSalesMan
+    Dim Repdatafn As New ClassSalesManFn
 
-    Dim SpDt As DataTable
-    Dim ColDt As DataTable
-    Dim Pbilldt As DataTable
-    Dim RtcColDt As DataTable
-    Dim Acdt As DataTable
+    Dim SpDt As New DataTable
+    Dim ColDt As New DataTable
+    Dim Pbilldt As New DataTable
+    Dim RtcColDt As New DataTable
+    Dim Acdt As New DataTable
     Dim LastVou As Double
-    Dim M_VehRDt As DataTable
+    Dim M_VehRDt As New DataTable
     ''' <summary>
     ''' Both start at 0, which is also a valid grid row and column index, so an unset value reads
     ''' the same as the first cell.
