@@ -28,13 +28,9 @@ Partial Public Class BRJVMDRXgrid
     Friend WithEvents Label1 As System.Windows.Forms.Label
 
     Dim drag As Boolean
-    ''' <summary>
-    ''' Object fields such as this table start as Nothing. Each must be assigned before its first
-    ''' use, or the access throws NullReferenceException.
-    ''' </summary>
-    Dim EditDt As DataTable
+    Dim EditDt As New DataTable
     Dim mousex As Integer
-    Dim RtcOUtdt As DataTable
+    Dim RtcOUtdt As New DataTable
     Dim mousey As Integer
     ''' <summary>
     ''' Numeric fields start at 0 and keep their value for the life of the form, so anything not
@@ -48,23 +44,23 @@ Partial Public Class BRJVMDRXgrid
     Dim Esc As Boolean
     Dim sSrchFlg As String
     Dim Editing As Boolean
-    Dim Acdata As ClassAcmas
-    Dim Brdata As ClassBrmas
-    Dim BrdataFn As ClassBrmasFn
-    Dim AcdataFn As ClassAcmasFn
-    Dim RctData As ClassPayVou
-    Dim RctDataFn As ClassPayVouFn
-    Dim Profitdata As ClassPrmas
-    Dim ProfitDataFn As ClassPrmasFn
-    Dim Repdata As ClassSalesMan
-    Dim Repdatafn As ClassSalesManFn
-    Dim SpDt As Data.DataTable
-    Dim ColDt As Data.DataTable
-    Dim Pbilldt As DataTable
-    Dim RtcColDt As DataTable
-    Dim Acdt As DataTable
+    Dim Acdata As New ClassAcmas
+    Dim Brdata As New ClassBrmas
+    Dim BrdataFn As New ClassBrmasFn
+    Dim AcdataFn As New ClassAcmasFn
+    Dim RctData As New ClassPayVou
+    Dim RctDataFn As New ClassPayVouFn
+    Dim Profitdata As New ClassPrmas
+    Dim ProfitDataFn As New ClassPrmasFn
+    Dim Repdata As New ClassSalesMan
+    Dim Repdatafn As New ClassSalesManFn
+    Dim SpDt As New Data.DataTable
+    Dim ColDt As New Data.DataTable
+    Dim Pbilldt As New DataTable
+    Dim RtcColDt As New DataTable
+    Dim Acdt As New DataTable
     Dim LastVou As Double
-    Dim M_VehRDt As DataTable
+    Dim M_VehRDt As New DataTable
     Dim m_EditingRow As Integer
     Dim m_EditCol As Integer
     ''' <summary>
