@@ -13,6 +13,7 @@ Partial Public Class Contravou
     Private Esc As Boolean
     Private sSrchFlg As String
     Private Editing As Boolean
+    Private m_Flex_Bcode As Boolean
     Private Acdata As New ClassAcmas
     Private Brdata As New ClassBrmas
     Private BrdataFn As New ClassBrmasFn
