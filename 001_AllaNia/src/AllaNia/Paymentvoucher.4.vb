@@ -1,7 +1,6 @@
 Imports DevExpress.XtraEditors
 Imports System.Data.SqlClient
 Imports System.Convert
-Imports System.String
 Imports System.Web
 Imports System.Math
 Imports CrystalDecisions.CrystalReports.Engine
