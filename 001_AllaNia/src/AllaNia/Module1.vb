@@ -604,7 +604,8 @@ L0:
         lngLen = MAX_COMPUTERNAME_LENGTH
         'Set CompName's buffer to MAX_COMPUTERNAME_LENGTH's size,
         CompName = Space$(CInt(MAX_COMPUTERNAME_LENGTH))
-        GetComputerName(CompName, lngLen)
+        ' kernel32's GetComputerName can't be had outside Windows: the framework gives the same name.
+        CompName = Environment.MachineName : lngLen = Len(CompName)
         RetVal = Left$(CompName, CInt(lngLen))
         RetVal = Trim$(CStr(RetVal))
         'Add Mac address to Computer name 
