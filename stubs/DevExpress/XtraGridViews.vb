@@ -78,6 +78,7 @@ Namespace DevExpress.XtraGrid.Views.Base
         Private m_SortField As String = ""
         Private m_SortDesc As Boolean
         Private m_LayoutDirty As Boolean = True
+        Private m_DataDirty As Boolean = True
         Friend m_Building As Boolean
         Private m_FocusedHandle As Integer = GridControl.InvalidRowHandle
         Private m_FocusedColumn As GridColumn
@@ -142,6 +143,7 @@ Namespace DevExpress.XtraGrid.Views.Base
             Dim oldHandle = m_FocusedHandle
             m_FocusedHandle = If(m_Data IsNot Nothing AndAlso m_Data.Count > 0, 0, GridControl.InvalidRowHandle)
             m_LayoutDirty = True
+            m_DataDirty = True
             EnsureLayout()
             ' New data moves the focus to its first row (or to none), as the grid reports.
             If m_FocusedHandle <> oldHandle Then RaiseEvent FocusedRowChanged(Me, New FocusedRowChangedEventArgs(oldHandle, m_FocusedHandle))
@@ -176,6 +178,7 @@ Namespace DevExpress.XtraGrid.Views.Base
         ''' <summary>Something that changes what the grid shows was set: lay the grid out again soon.</summary>
         Friend Sub LayoutChanged()
             m_LayoutDirty = True
+            m_DataDirty = True
             If IsMainView AndAlso Not m_Building Then GridControl.ScheduleLayout()
         End Sub
 
@@ -210,7 +213,8 @@ Namespace DevExpress.XtraGrid.Views.Base
 
         ''' <summary>Puts the sort (group columns first) and the filter (criteria and find text) on the data.</summary>
         Friend Sub EnsureData()
-            If m_Data Is Nothing Then Exit Sub
+            If m_Data Is Nothing OrElse Not m_DataDirty Then Exit Sub
+            m_DataDirty = False
             Dim parts As New List(Of String)
             For Each c In GroupColumns()
                 If HasField(c.FieldName) Then parts.Add("[" & c.FieldName & "] ASC")
@@ -362,6 +366,7 @@ Namespace DevExpress.XtraGrid.Views.Base
             If c Is Nothing OrElse Not HasField(c.FieldName) Then Exit Sub
             If m_SortField = c.FieldName Then m_SortDesc = Not m_SortDesc Else m_SortField = c.FieldName : m_SortDesc = False
             m_LayoutDirty = True
+            m_DataDirty = True
             EnsureLayout()
         End Sub
 
@@ -398,6 +403,16 @@ Namespace DevExpress.XtraGrid.Views.Base
             Try
                 g.CurrentCell = g.Rows(rowIndex).Cells(colIndex)
             Catch ex As InvalidOperationException
+                ' The grid is committing an edit (the focus was set from an editor event): move once it is done.
+                GridControl.BeginInvokeIfCreated(Sub()
+                                                     If g.IsHandleCreated AndAlso rowIndex < g.RowCount AndAlso colIndex < g.ColumnCount AndAlso Not g.IsCurrentCellInEditMode Then
+                                                         Try
+                                                             g.CurrentCell = g.Rows(rowIndex).Cells(colIndex)
+                                                             CurrentCellMoved()
+                                                         Catch ex2 As InvalidOperationException
+                                                         End Try
+                                                     End If
+                                                 End Sub)
             End Try
         End Sub
 
@@ -610,6 +625,7 @@ Namespace DevExpress.XtraGrid.Views.Base
 
         Public Sub RefreshData()
             m_LayoutDirty = True
+            m_DataDirty = True
             EnsureLayout()
             Grid?.Invalidate()
         End Sub
@@ -645,6 +661,7 @@ Namespace DevExpress.XtraGrid.Views.Base
 
         Friend Sub SetFindText(text As String)
             m_FindText = If(text, "").Trim()
+            m_DataDirty = True
             EnsureData()
             GridControl?.SetFooter(FooterText())
         End Sub
@@ -657,6 +674,7 @@ Namespace DevExpress.XtraGrid.Views.Base
 
         Public Sub ExpandAllGroups()
             m_LayoutDirty = True
+            m_DataDirty = True
             EnsureLayout()
         End Sub
 
