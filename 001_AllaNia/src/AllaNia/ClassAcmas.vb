@@ -118,7 +118,7 @@ Public Class ClassAcmasFn
         Acdata.Adstno = RnullS(Dr("ad_stno"))
         Acdata.Adcstno = RnullS(Dr("ad_cstno"))
         Acdata.Adrc = RnullS(Dr("ad_rc"))
-        Acdata.Adcrllimit = rnull(Dr("ad_crlimit"))
+        Acdata.Adcrllimit = rnull(Dr("ad_crllimit"))
         Acdata.Adcrp = rnull(Dr("ad_crp"))
         Acdata.AdDis = rnull(Dr("ad_dis"))
         Acdata.Adftyp = CInt(rnull(Dr("ad_ftyp")))
