@@ -421,8 +421,6 @@ Nxt:
             If Len(Trim(TxtCode.Text)) = 0 Then : e.Cancel = True : Exit Sub : End If
             AcdataFn.GetAcmas(Trim(TxtCode.Text), Acdata, DbService1)
             If Acdata.AcExists = False Then : e.Cancel = True : Exit Sub : End If
-            ' Cash and bank Account Selected
-            If Acdata.Actyp <> "1" Then : e.Cancel = True : Exit Sub : End If
             LblCabank.Text = Acdata.Acnm
             TxtCode.Tag = Acdata.Acid
             KtFlex1.Refresh()
