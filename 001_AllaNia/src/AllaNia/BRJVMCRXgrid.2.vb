@@ -8,8 +8,8 @@ Partial Public Class BRJVMCRXgrid
     ''' Lookup records and the helpers that fill them, reused on every key press so each lookup
     ''' overwrites the last result.
     ''' </summary>
-    Private Acdata As ClassAcmas, Brdata As ClassBrmas, BrdataFn As ClassBrmasFn, AcdataFn As ClassAcmasFn, _
-            Profitdata As ClassPrmas, ProfitDataFn As ClassPrmasFn
+    Private Acdata As New ClassAcmas, Brdata As New ClassBrmas, BrdataFn As New ClassBrmasFn, AcdataFn As New ClassAcmasFn, _
+            Profitdata As New ClassPrmas, ProfitDataFn As New ClassPrmasFn
 
     Private Sub GridView2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
         Try

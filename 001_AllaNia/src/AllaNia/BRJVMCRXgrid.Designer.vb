@@ -83,9 +83,9 @@ Partial Class BRJVMCRXgrid
     Friend WithEvents DgvOut As System.Windows.Forms.DataGridView
     Friend WithEvents Label22 As System.Windows.Forms.Label
     Private drag As Boolean
-    Private EditDt As DataTable
+    Private EditDt As New DataTable
     Private mousex As Integer
-    Private RtcOUtdt As DataTable
+    Private RtcOUtdt As New DataTable
     Private mousey As Integer
     Private Clb As Double
     Friend WithEvents PanelGrid As Panel
@@ -99,18 +99,18 @@ Partial Class BRJVMCRXgrid
     Private Esc As Boolean
     Private sSrchFlg As String
     Private Editing As Boolean
-    Dim RctData As ClassRctVou
-    Dim RctDataFn As ClassRctVouFn
-    Dim Repdata As ClassSalesMan
-    Dim Repdatafn As ClassSalesManFn
+    Dim RctData As New ClassRctVou
+    Dim RctDataFn As New ClassRctVouFn
+    Dim Repdata As New ClassSalesMan
+    Dim Repdatafn As New ClassSalesManFn
 
-    Private SpDt As DataTable
-    Private ColDt As DataTable
-    Private Pbilldt As DataTable
-    Private RtcColDt As DataTable
-    Private Acdt As DataTable
+    Private SpDt As New DataTable
+    Private ColDt As New DataTable
+    Private Pbilldt As New DataTable
+    Private RtcColDt As New DataTable
+    Private Acdt As New DataTable
     Private LastVou As Double
-    Private M_VehRDt As DataTable
+    Private M_VehRDt As New DataTable
     Private m_EditingRow As Int32
     Private m_EditCol As Int32
     Public Shared i As Integer
