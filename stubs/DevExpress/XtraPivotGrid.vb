@@ -76,21 +76,10 @@ Namespace DevExpress.XtraPivotGrid
             Owner?.LayoutFields()
         End Sub
 
-        Public Shadows Sub Add(field As PivotGridField)
-            MyBase.Add(field)
-            Owner?.LayoutFields()
-        End Sub
-
         Public Shadows Sub Clear()
             MyBase.Clear()
             Owner?.LayoutFields()
         End Sub
-
-        Default Public Shadows ReadOnly Property Item(index As Integer) As PivotGridField
-            Get
-                Return MyBase.Item(index)
-            End Get
-        End Property
 
         Default Public Shadows ReadOnly Property Item(fieldName As String) As PivotGridField
             Get
@@ -297,6 +286,7 @@ Namespace DevExpress.XtraPivotGrid
                     Next
                 End If
 
+                If m_Grid.Columns.Count = 0 Then Exit Sub
                 Dim addLine = Sub(rowValues As Object(), lineRows As List(Of DataRow), grand As Boolean)
                                   Dim cells(m_Grid.Columns.Count - 1) As PivotCell
                                   Dim values(m_Grid.Columns.Count - 1) As Object

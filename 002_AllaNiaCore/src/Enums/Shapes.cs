@@ -1,0 +1,16 @@
+namespace AllaNia.Core.Enums
+{
+    public enum Shapes
+    {
+        Line,
+        Circle,
+        Triangle,
+        Square,
+        Rectangle,
+        Pentagon,
+        Hexagon,
+        Star,
+        PolyLine,
+        Freehand
+    }
+}
