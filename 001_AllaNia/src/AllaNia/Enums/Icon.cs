@@ -1,5 +1,8 @@
 namespace AllaNia.Enums
 {
+    /// <summary>
+    /// The icon of a placed source; its number names the icon file, Icons\<n>.png.
+    /// </summary>
     public enum Icon
     {
         Null,

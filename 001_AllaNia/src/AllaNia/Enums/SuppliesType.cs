@@ -2,6 +2,5 @@ namespace AllaNia.Enums
 {
     public enum SuppliesType
     {
-        None
     }
 }
