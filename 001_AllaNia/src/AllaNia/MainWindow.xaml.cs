@@ -204,10 +204,13 @@ namespace AllaNia
                 _homePage = null;
         }
 
+        /// <summary>
+        /// Opens the book at page, or at its first page when page is not one of the book's.
+        /// </summary>
         private void OpenBookAt(int page)
         {
             CloseHomePage(_homePage);
-            ShowPage(page);
+            ShowPage(page > _book.BookInfo.FirstPage ? page : _book.BookInfo.FirstPage + 1);
         }
 
         #endregion
@@ -644,6 +647,7 @@ namespace AllaNia
                     CloseOver(uc);
                     CommonService.ActivityIsShowing = false;
                     _activities = null;
+                    OpenBookAt(TmpPageNo);
                 };
                 _activities.QuestionInfoClickedEventHandler += (model, control) => ShowOver(new ActivityInfo(model));
                 _activities.AnswerImageClickedEventHandler += (model, control) => control.ShowActivityResult();
