@@ -1,4 +1,3 @@
-
 namespace AllaNia.Events
 {
    /// <summary>
