@@ -1,7 +1,7 @@
 namespace AllaNia.Models
 {
     /// <summary>
-    /// A gap of an alphabet gap-filling question, at X, Y on the page.
+    /// A gap of a gap-filling question, at X, Y on the page: its size, its kind and its answer.
     /// </summary>
     public class GapFillingItemModel
     {
@@ -9,5 +9,12 @@ namespace AllaNia.Models
         public double Y { get; set; }
         public double Width { get; set; }
         public double Height { get; set; }
+        public GapFillingItemTypes Type { get; set; }
+        public string Answer { get; set; }
+    }
+
+    public enum GapFillingItemTypes
+    {
+        Default
     }
 }

@@ -1,7 +1,0 @@
-namespace AllaNia.Enums
-{
-    public enum GeneralTypes
-    {
-        Undefined
-    }
-}

@@ -1,8 +1,0 @@
-namespace AllaNia.Enums
-{
-    public enum QuestionType
-    {
-        Default,
-        BoslukDoldurma
-    }
-}

@@ -1,6 +1,0 @@
-namespace AllaNia.Enums
-{
-    public enum SolutionType
-    {
-    }
-}

@@ -1,6 +1,0 @@
-namespace AllaNia.Models
-{
-    public enum GapFillingType
-    {
-    }
-}
