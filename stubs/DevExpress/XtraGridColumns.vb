@@ -232,21 +232,16 @@ Namespace DevExpress.XtraGrid
 
     ''' <summary>A summary over the rows of a view (or of one group): sum, average, count, min or max of a field.</summary>
     Public Class GridSummaryItem
-        Private m_SummaryValue As Object
         Public Property FieldName As String = ""
         Public Property SummaryType As SummaryItemType = SummaryItemType.None
         Public Property DisplayFormat As String = ""
 
-        ''' <summary>The value last worked out for the whole view.</summary>
-        Public ReadOnly Property SummaryValue As Object
+        ''' <summary>The summary over the rows the view shows now.</summary>
+        Public Overridable ReadOnly Property SummaryValue As Object
             Get
-                Return m_SummaryValue
+                Return Nothing
             End Get
         End Property
-
-        Friend Sub SetValue(v As Object)
-            m_SummaryValue = v
-        End Sub
 
         ''' <summary>Works the summary out over the given values (DBNull and Nothing are left out of all but Count).</summary>
         Friend Function Compute(values As IEnumerable(Of Object)) As Object
@@ -303,6 +298,14 @@ Namespace DevExpress.XtraGrid
     Public Class GridColumnSummaryItem
         Inherits GridSummaryItem
         Friend Column As Columns.GridColumn
+
+        Public Overrides ReadOnly Property SummaryValue As Object
+            Get
+                If Column?.View Is Nothing OrElse SummaryType = SummaryItemType.None Then Return Nothing
+                If FieldName = "" Then FieldName = Column.FieldName
+                Return Column.View.SummaryOfAll(Me)
+            End Get
+        End Property
     End Class
 
     Public Class GridGroupSummaryItemCollection

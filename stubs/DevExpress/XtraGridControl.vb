@@ -144,6 +144,9 @@ Namespace DevExpress.XtraGrid
         Friend Sub GridKeyDown(e As KeyEventArgs)
             m_MainView?.RaiseKeyDown(e)
             If Not e.Handled Then OnKeyDown(e)
+            If e.KeyCode = Keys.Space AndAlso Not e.Handled AndAlso m_Grid.CurrentCell IsNot Nothing AndAlso Not m_Grid.IsCurrentCellInEditMode Then
+                MainColumnView?.ToggleSelector(m_Grid.CurrentCell.RowIndex, m_Grid.CurrentCell.ColumnIndex)
+            End If
         End Sub
 
         Friend Sub GridKeyPress(e As KeyPressEventArgs)
@@ -154,6 +157,7 @@ Namespace DevExpress.XtraGrid
         Friend Sub GridClick(e As EventArgs)
             m_MainView?.RaiseClick(e)
             OnClick(e)
+            If m_Grid.ClickedCell.X >= 0 AndAlso m_Grid.ClickedCell.Y >= 0 Then MainColumnView?.ToggleSelector(m_Grid.ClickedCell.Y, m_Grid.ClickedCell.X)
         End Sub
 
         Friend Sub GridDoubleClick(e As EventArgs)
@@ -289,6 +293,19 @@ Namespace DevExpress.XtraGrid
             End If
             Return MyBase.ProcessDialogKey(keyData)
         End Function
+
+        ''' <summary>The cell (column, row) the last mouse press was on; (-1, -1) outside the cells.</summary>
+        Friend ClickedCell As New Point(-1, -1)
+
+        Protected Overrides Sub OnCellMouseDown(e As DataGridViewCellMouseEventArgs)
+            ClickedCell = New Point(e.ColumnIndex, e.RowIndex)
+            MyBase.OnCellMouseDown(e)
+        End Sub
+
+        Protected Overrides Sub OnMouseDown(e As MouseEventArgs)
+            ClickedCell = New Point(-1, -1)
+            MyBase.OnMouseDown(e)
+        End Sub
 
         Protected Overrides Sub OnClick(e As EventArgs)
             MyBase.OnClick(e)

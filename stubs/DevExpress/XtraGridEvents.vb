@@ -209,10 +209,41 @@ Namespace DevExpress.XtraGrid.Views.Grid
     End Class
 
     Public Class GridOptionsSelection
+        Friend View As DevExpress.XtraGrid.Views.Base.ColumnView
+        Private m_MultiSelect As Boolean
+        Private m_MultiSelectMode As GridMultiSelectMode
+        Private m_CheckBoxSelectorField As String = ""
         Public Property InvertSelection As Boolean
+
         Public Property MultiSelect As Boolean
+            Get
+                Return m_MultiSelect
+            End Get
+            Set(value As Boolean)
+                m_MultiSelect = value
+                View?.LayoutChanged()
+            End Set
+        End Property
+
         Public Property MultiSelectMode As GridMultiSelectMode
-        Public Property CheckBoxSelectorField As String = ""
+            Get
+                Return m_MultiSelectMode
+            End Get
+            Set(value As GridMultiSelectMode)
+                m_MultiSelectMode = value
+                View?.LayoutChanged()
+            End Set
+        End Property
+
+        Public Property CheckBoxSelectorField As String
+            Get
+                Return m_CheckBoxSelectorField
+            End Get
+            Set(value As String)
+                m_CheckBoxSelectorField = If(value, "")
+                View?.LayoutChanged()
+            End Set
+        End Property
     End Class
 
     Public Class GridOptionsFilter

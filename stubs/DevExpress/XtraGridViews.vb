@@ -91,6 +91,7 @@ Namespace DevExpress.XtraGrid.Views.Base
         Private m_ShowNewRow As Boolean
         Private m_NewRow As DataRow
         Private m_NewRowDirty As Boolean
+        Private m_SelectorColumn As GridColumn
 
         Public Sub New()
             Columns = New GridColumnCollection(Me)
@@ -263,6 +264,15 @@ Namespace DevExpress.XtraGrid.Views.Base
                 g.RowCount = 0
                 g.Columns.Clear()
                 Dim editable = OptionsBehavior.Editable AndAlso Not OptionsBehavior.ReadOnly
+                Dim selField = SelectorField()
+                m_SelectorColumn = Nothing
+                If selField <> "" AndAlso HasField(selField) Then
+                    ' The check-box column that ticks rows writes its value into the selector field.
+                    m_SelectorColumn = New GridColumn With {.FieldName = selField, .Name = selField}
+                    Dim sc As New DataGridViewCheckBoxColumn With {.Tag = m_SelectorColumn, .Name = "dxSelector", .HeaderText = "", .Width = 30, .ReadOnly = True,
+                        .SortMode = DataGridViewColumnSortMode.NotSortable}
+                    g.Columns.Add(sc)
+                End If
                 For Each c In DisplayColumns()
                     Dim gc As New DataGridViewColumn(New MaskBoxCell())
                     gc.Tag = c
@@ -345,6 +355,22 @@ Namespace DevExpress.XtraGrid.Views.Base
             m_NewRow = Nothing
             m_NewRowDirty = False
             GridControl.BeginInvokeIfCreated(Sub() r.Table.Rows.Add(r))
+        End Sub
+
+        ''' <summary>The field a check-box column ticks rows in, or "" when rows aren't ticked.</summary>
+        Friend Overridable Function SelectorField() As String
+            Return ""
+        End Function
+
+        ''' <summary>Ticks or unticks a row in the check-box column (after the click or Space key was reported).</summary>
+        Friend Sub ToggleSelector(rowIndex As Integer, columnIndex As Integer)
+            Dim g = Grid
+            If g Is Nothing OrElse m_SelectorColumn Is Nothing OrElse GridColumnOf(g, columnIndex) IsNot m_SelectorColumn Then Exit Sub
+            If rowIndex < 0 OrElse m_Data Is Nothing OrElse rowIndex >= m_Data.Count Then Exit Sub
+            Dim v = GetRowCellValue(rowIndex, m_SelectorColumn.FieldName)
+            Dim ticked = v IsNot Nothing AndAlso Not IsDBNull(v) AndAlso CBool(v)
+            SetRowCellValue(rowIndex, m_SelectorColumn.FieldName, Not ticked)
+            g.InvalidateRow(rowIndex)
         End Sub
 
         Friend Overridable Function AllowSorting() As Boolean
@@ -728,7 +754,7 @@ Namespace DevExpress.XtraGrid.Views.Base
             Dim g = Grid
             If g Is Nothing OrElse m_Data Is Nothing OrElse e.RowIndex < 0 OrElse e.RowIndex > m_Data.Count Then Exit Sub
             Dim c = GridColumnOf(g, e.ColumnIndex)
-            If c Is Nothing Then Exit Sub
+            If c Is Nothing OrElse c Is m_SelectorColumn Then Exit Sub
             Dim h = If(e.RowIndex = NewItemIndex, GridControl.NewItemRowHandle, e.RowIndex)
             If h = e.RowIndex AndAlso e.RowIndex >= m_Data.Count Then Exit Sub
             Dim value = e.Value
@@ -747,6 +773,7 @@ Namespace DevExpress.XtraGrid.Views.Base
             Dim row = DataRowOf(If(e.RowIndex = NewItemIndex, GridControl.NewItemRowHandle, e.RowIndex))
             If c Is Nothing OrElse row Is Nothing Then Exit Sub
             e.Value = FieldValue(row, -1, c, c.FieldName)
+            If c Is m_SelectorColumn Then e.Value = e.Value IsNot Nothing AndAlso Not IsDBNull(e.Value) AndAlso CBool(e.Value)
         End Sub
 
         ''' <summary>An edited value is posted: it goes into the row (a value that doesn't fit the field is refused).</summary>
@@ -851,6 +878,12 @@ Namespace DevExpress.XtraGrid.Views.Base
             Return item.Compute(rowHandles.Select(Function(h) GetRowCellValue(h, item.FieldName)))
         End Function
 
+        Friend Function SummaryOfAll(item As GridSummaryItem) As Object
+            EnsureData()
+            If m_Data Is Nothing Then Return Nothing
+            Return SummaryOf(item, Enumerable.Range(0, m_Data.Count))
+        End Function
+
         Friend Overridable Function ShowFooter() As Boolean
             Return False
         End Function
@@ -868,14 +901,10 @@ Namespace DevExpress.XtraGrid.Views.Base
                 Next
             End If
             If ShowFooter() Then
-                Dim all = Enumerable.Range(0, m_Data.Count).ToList()
                 Dim totals As New List(Of String)
                 For Each c In Columns
                     If c.SummaryItem.SummaryType = SummaryItemType.None Then Continue For
-                    If c.SummaryItem.FieldName = "" Then c.SummaryItem.FieldName = c.FieldName
-                    Dim v = SummaryOf(c.SummaryItem, all)
-                    c.SummaryItem.SetValue(v)
-                    totals.Add(c.GetCaption() & " " & c.SummaryItem.FormatValue(v))
+                    totals.Add(c.GetCaption() & " " & c.SummaryItem.FormatValue(c.SummaryItem.SummaryValue))
                 Next
                 If totals.Count > 0 Then lines.Add("Total   " & String.Join("   ", totals))
             End If
@@ -972,6 +1001,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
 
         Public Sub New()
             OptionsView.View = Me
+            OptionsSelection.View = Me
         End Sub
 
         Public Sub New(grid As GridControl)
@@ -1014,6 +1044,11 @@ Namespace DevExpress.XtraGrid.Views.Grid
 
         Friend Overrides Function ShowFooter() As Boolean
             Return OptionsView.ShowFooter
+        End Function
+
+        Friend Overrides Function SelectorField() As String
+            If OptionsSelection.MultiSelect AndAlso OptionsSelection.MultiSelectMode = GridMultiSelectMode.CheckBoxRowSelect Then Return OptionsSelection.CheckBoxSelectorField
+            Return ""
         End Function
 
         Friend Overrides Sub ApplyViewAppearance(g As DataGridView)
