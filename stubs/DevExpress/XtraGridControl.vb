@@ -21,6 +21,7 @@ Namespace DevExpress.XtraGrid
         Private m_DataSource As Object
         Private m_MainView As BaseView
         Private m_LayoutPending As Boolean
+        Private m_FooterPending As Boolean
 
         Public Sub New()
             m_Grid = New GridInnerView(Me) With {.Dock = DockStyle.Fill, .AutoGenerateColumns = False, .VirtualMode = True,
@@ -100,11 +101,16 @@ Namespace DevExpress.XtraGrid
             If IsHandleCreated Then BeginInvoke(action) Else action()
         End Sub
 
+        ''' <summary>Works the footer out again once the code that changed the data has finished (once for many changes).</summary>
         Friend Sub ScheduleFooter()
-            If IsHandleCreated Then
-                BeginInvoke(New MethodInvoker(Sub() SetFooter(MainColumnView?.FooterText())))
-            Else
-                SetFooter(MainColumnView?.FooterText())
+            If Not IsHandleCreated Then
+                m_FooterPending = True
+            ElseIf Not m_FooterPending Then
+                m_FooterPending = True
+                BeginInvoke(New MethodInvoker(Sub()
+                                                  m_FooterPending = False
+                                                  SetFooter(MainColumnView?.FooterText())
+                                              End Sub))
             End If
         End Sub
 
@@ -133,6 +139,10 @@ Namespace DevExpress.XtraGrid
             ' The focused part of the grid answers to the grid's name, as the grid itself does.
             m_Grid.Name = Name
             MainColumnView?.EnsureLayout()
+            If m_FooterPending Then
+                m_FooterPending = False
+                SetFooter(MainColumnView?.FooterText())
+            End If
         End Sub
 
         Protected Overrides Sub OnGotFocus(e As EventArgs)
