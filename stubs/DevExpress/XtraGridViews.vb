@@ -72,14 +72,14 @@ Namespace DevExpress.XtraGrid.Views.Base
     Public Class ColumnView
         Inherits BaseView
 
-        Friend m_Data As DataView
+        Private m_Data As DataView
         Private m_Criteria As DevExpress.Data.Filtering.CriteriaOperator
         Private m_FindText As String = ""
         Private m_SortField As String = ""
         Private m_SortDesc As Boolean
         Private m_LayoutDirty As Boolean = True
         Private m_DataDirty As Boolean = True
-        Friend m_Building As Boolean
+        Private m_Building As Boolean
         Private m_FocusedHandle As Integer = GridControl.InvalidRowHandle
         Private m_FocusedColumn As GridColumn
         Private m_ActiveEditor As DevExpress.XtraEditors.BaseEdit
