@@ -37,6 +37,7 @@ Public Class Search_Frm
     Dim m_ColDetails As Array
     Dim m_Grp As String
     Dim s_Constring As String
+    Dim m_SetHeading As Boolean
 
     ''' <summary>
     ''' Qry is the base query, HeadStr the column headings separated by "|", ColumnDtls the column
@@ -73,8 +74,6 @@ Public Class Search_Frm
     Private Sub LoadData()
         Dim DsData As DataSet
         Dim Qry As String
-        Dim arrHead As String()
-        Dim i As Integer
 
         Qry = m_Qry
         If m_Grp <> "N" Then
@@ -85,13 +84,24 @@ Public Class Search_Frm
         Srv.Url = m_URL
         DsData = Srv.fvSrch(s_Constring, Qry)
         m_Datatable = DsData.Tables(0)
+        m_SetHeading = False
         DgvSearch.DataSource = m_Datatable.DefaultView
+    End Sub
 
+    ''' <summary>
+    ''' The grid makes its columns only once the window is created, so the headings are set from
+    ''' Load, the first time only.
+    ''' </summary>
+    Private Sub SetHeading()
+        Dim arrHead As String()
+        Dim i As Integer
+        If m_SetHeading Or DgvSearch.Columns.Count = 0 Then Exit Sub
         arrHead = Split(m_Heading, "|")
         For i = 0 To Math.Min(arrHead.GetUpperBound(0), DgvSearch.Columns.Count - 1)
             DgvSearch.Columns(i).HeaderText = Trim(arrHead(i))
             DgvSearch.Columns(i).Width = arrHead(i).Length * 8
         Next
+        m_SetHeading = True
     End Sub
 
     ''' <summary>
@@ -181,6 +191,7 @@ Public Class Search_Frm
     Private Sub Search_Frm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.DgvSearch.Width = Me.Width - 30
         Srv.Url = m_URL
+        SetHeading()
     End Sub
 End Class
 End Namespace
