@@ -185,14 +185,7 @@ Namespace DevExpress.XtraGrid.Columns
             Return Nothing
         End Function
 
-        Public Function ColumnByName(name As String) As GridColumn
-            For Each c In m_Items
-                If String.Equals(c.Name, name, StringComparison.OrdinalIgnoreCase) Then Return c
-            Next
-            Return Nothing
-        End Function
-
-        Public Function Add(column As GridColumn) As GridColumn
+        Friend Function Add(column As GridColumn) As GridColumn
             column.View = m_View
             If column.Visible AndAlso column.VisibleIndex < 0 Then column.VisibleIndex = NextVisibleIndex()
             m_Items.Add(column)
@@ -212,7 +205,7 @@ Namespace DevExpress.XtraGrid.Columns
             m_View?.LayoutChanged()
         End Sub
 
-        Public Function IndexOf(column As GridColumn) As Integer
+        Friend Function IndexOf(column As GridColumn) As Integer
             Return m_Items.IndexOf(column)
         End Function
 
@@ -239,21 +232,16 @@ Namespace DevExpress.XtraGrid
 
     ''' <summary>A summary over the rows of a view (or of one group): sum, average, count, min or max of a field.</summary>
     Public Class GridSummaryItem
-        Private m_SummaryValue As Object
         Public Property FieldName As String = ""
         Public Property SummaryType As SummaryItemType = SummaryItemType.None
         Public Property DisplayFormat As String = ""
 
-        ''' <summary>The value last worked out for the whole view.</summary>
-        Public ReadOnly Property SummaryValue As Object
+        ''' <summary>The summary over the rows the view shows now.</summary>
+        Public Overridable ReadOnly Property SummaryValue As Object
             Get
-                Return m_SummaryValue
+                Return Nothing
             End Get
         End Property
-
-        Friend Sub SetValue(v As Object)
-            m_SummaryValue = v
-        End Sub
 
         ''' <summary>Works the summary out over the given values (DBNull and Nothing are left out of all but Count).</summary>
         Friend Function Compute(values As IEnumerable(Of Object)) As Object
@@ -310,6 +298,14 @@ Namespace DevExpress.XtraGrid
     Public Class GridColumnSummaryItem
         Inherits GridSummaryItem
         Friend Column As Columns.GridColumn
+
+        Public Overrides ReadOnly Property SummaryValue As Object
+            Get
+                If Column?.View Is Nothing OrElse SummaryType = SummaryItemType.None Then Return Nothing
+                If FieldName = "" Then FieldName = Column.FieldName
+                Return Column.View.SummaryOfAll(Me)
+            End Get
+        End Property
     End Class
 
     Public Class GridGroupSummaryItemCollection

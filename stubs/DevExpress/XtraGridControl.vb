@@ -7,7 +7,7 @@ Imports DevExpress.XtraGrid.Views.Base
 Namespace DevExpress.XtraGrid
 
     Public Class GridControl
-        Inherits UserControl
+        Inherits Control
         Implements ISupportInitialize
 
         Public Const InvalidRowHandle As Integer = -2147483648
@@ -21,6 +21,7 @@ Namespace DevExpress.XtraGrid
         Private m_DataSource As Object
         Private m_MainView As BaseView
         Private m_LayoutPending As Boolean
+        Private m_FooterPending As Boolean
 
         Public Sub New()
             m_Grid = New GridInnerView(Me) With {.Dock = DockStyle.Fill, .AutoGenerateColumns = False, .VirtualMode = True,
@@ -96,11 +97,20 @@ Namespace DevExpress.XtraGrid
             End If
         End Sub
 
+        Friend Sub BeginInvokeIfCreated(action As Action)
+            If IsHandleCreated Then BeginInvoke(action) Else action()
+        End Sub
+
+        ''' <summary>Works the footer out again once the code that changed the data has finished (once for many changes).</summary>
         Friend Sub ScheduleFooter()
-            If IsHandleCreated Then
-                BeginInvoke(New MethodInvoker(Sub() SetFooter(MainColumnView?.FooterText())))
-            Else
-                SetFooter(MainColumnView?.FooterText())
+            If Not IsHandleCreated Then
+                m_FooterPending = True
+            ElseIf Not m_FooterPending Then
+                m_FooterPending = True
+                BeginInvoke(New MethodInvoker(Sub()
+                                                  m_FooterPending = False
+                                                  SetFooter(MainColumnView?.FooterText())
+                                              End Sub))
             End If
         End Sub
 
@@ -126,7 +136,13 @@ Namespace DevExpress.XtraGrid
 
         Protected Overrides Sub OnHandleCreated(e As EventArgs)
             MyBase.OnHandleCreated(e)
+            ' The focused part of the grid answers to the grid's name, as the grid itself does.
+            m_Grid.Name = Name
             MainColumnView?.EnsureLayout()
+            If m_FooterPending Then
+                m_FooterPending = False
+                SetFooter(MainColumnView?.FooterText())
+            End If
         End Sub
 
         Protected Overrides Sub OnGotFocus(e As EventArgs)
@@ -138,6 +154,9 @@ Namespace DevExpress.XtraGrid
         Friend Sub GridKeyDown(e As KeyEventArgs)
             m_MainView?.RaiseKeyDown(e)
             If Not e.Handled Then OnKeyDown(e)
+            If e.KeyCode = Keys.Space AndAlso Not e.Handled AndAlso m_Grid.CurrentCell IsNot Nothing AndAlso Not m_Grid.IsCurrentCellInEditMode Then
+                MainColumnView?.ToggleSelector(m_Grid.CurrentCell.RowIndex, m_Grid.CurrentCell.ColumnIndex)
+            End If
         End Sub
 
         Friend Sub GridKeyPress(e As KeyPressEventArgs)
@@ -148,6 +167,7 @@ Namespace DevExpress.XtraGrid
         Friend Sub GridClick(e As EventArgs)
             m_MainView?.RaiseClick(e)
             OnClick(e)
+            If m_Grid.ClickedCell.X >= 0 AndAlso m_Grid.ClickedCell.Y >= 0 Then MainColumnView?.ToggleSelector(m_Grid.ClickedCell.Y, m_Grid.ClickedCell.X)
         End Sub
 
         Friend Sub GridDoubleClick(e As EventArgs)
@@ -185,7 +205,12 @@ Namespace DevExpress.XtraGrid
 
         Protected Overrides Sub OnCellValueNeeded(e As DataGridViewCellValueEventArgs)
             MyBase.OnCellValueNeeded(e)
-            View?.UnboundValueNeeded(e)
+            View?.CellValueNeeded(e)
+        End Sub
+
+        Protected Overrides Sub OnCellValuePushed(e As DataGridViewCellValueEventArgs)
+            MyBase.OnCellValuePushed(e)
+            View?.CellValuePushed(e)
         End Sub
 
         Protected Overrides Sub OnCellPainting(e As DataGridViewCellPaintingEventArgs)
@@ -213,7 +238,7 @@ Namespace DevExpress.XtraGrid
 
         Protected Overrides Sub OnCellValidating(e As DataGridViewCellValidatingEventArgs)
             MyBase.OnCellValidating(e)
-            If IsCurrentCellInEditMode AndAlso IsCurrentCellDirty AndAlso View IsNot Nothing AndAlso Not e.Cancel Then View.ValidateEdit(e)
+            If View IsNot Nothing AndAlso Not e.Cancel Then View.ValidateEdit(e)
         End Sub
 
         Protected Overrides Sub OnCellParsing(e As DataGridViewCellParsingEventArgs)
@@ -236,8 +261,26 @@ Namespace DevExpress.XtraGrid
         End Sub
 
         Protected Overrides Sub OnKeyDown(e As KeyEventArgs)
+            If e.KeyCode = Keys.Enter AndAlso Not e.Control AndAlso Not e.Alt Then
+                EnterKey(e.KeyData)
+                e.Handled = True
+                Exit Sub
+            End If
             m_Owner.GridKeyDown(e)
             If Not e.Handled Then MyBase.OnKeyDown(e)
+        End Sub
+
+        ''' <summary>Enter opens the cell's editor, or posts the edited value, and stays in the cell; the view's
+        ''' KeyDown sees it (after the value is posted).</summary>
+        Private Sub EnterKey(keyData As Keys)
+            If IsCurrentCellInEditMode Then
+                If Not EndEdit() OrElse IsCurrentCellInEditMode Then Exit Sub
+                m_Owner.GridKeyDown(New KeyEventArgs(keyData))
+                Exit Sub
+            End If
+            Dim e As New KeyEventArgs(keyData)
+            m_Owner.GridKeyDown(e)
+            If Not e.Handled AndAlso CurrentCell IsNot Nothing AndAlso Not CurrentCell.ReadOnly Then BeginEdit(True)
         End Sub
 
         Protected Overrides Sub OnKeyPress(e As KeyPressEventArgs)
@@ -245,16 +288,34 @@ Namespace DevExpress.XtraGrid
             If Not e.Handled Then MyBase.OnKeyPress(e)
         End Sub
 
-        ''' <summary>Enter, Tab and Escape are taken by the DataGridView before KeyDown: the view sees them first.</summary>
+        ''' <summary>Enter, Tab and Escape are taken by the DataGridView before KeyDown: the view sees them first.
+        ''' Enter opens the cell's editor, or posts the edited value, and stays in the cell.</summary>
         Protected Overrides Function ProcessDialogKey(keyData As Keys) As Boolean
             Dim key = keyData And Keys.KeyCode
-            If Not IsCurrentCellInEditMode AndAlso (key = Keys.Enter OrElse key = Keys.Tab OrElse key = Keys.Escape) Then
+            If key = Keys.Enter AndAlso (keyData And (Keys.Control Or Keys.Alt)) = Keys.None Then
+                EnterKey(keyData)
+                Return True
+            End If
+            If Not IsCurrentCellInEditMode AndAlso (key = Keys.Tab OrElse key = Keys.Escape) Then
                 Dim e As New KeyEventArgs(keyData)
                 m_Owner.GridKeyDown(e)
                 If e.Handled OrElse e.SuppressKeyPress Then Return True
             End If
             Return MyBase.ProcessDialogKey(keyData)
         End Function
+
+        ''' <summary>The cell (column, row) the last mouse press was on; (-1, -1) outside the cells.</summary>
+        Friend ClickedCell As New Point(-1, -1)
+
+        Protected Overrides Sub OnCellMouseDown(e As DataGridViewCellMouseEventArgs)
+            ClickedCell = New Point(e.ColumnIndex, e.RowIndex)
+            MyBase.OnCellMouseDown(e)
+        End Sub
+
+        Protected Overrides Sub OnMouseDown(e As MouseEventArgs)
+            ClickedCell = New Point(-1, -1)
+            MyBase.OnMouseDown(e)
+        End Sub
 
         Protected Overrides Sub OnClick(e As EventArgs)
             MyBase.OnClick(e)
@@ -273,6 +334,13 @@ Namespace DevExpress.XtraGrid
 
         Public Sub New()
         End Sub
+
+        Public Overrides Function Clone() As Object
+            Dim c As New MaskBoxCell()
+            c.Style = Style
+            c.ValueType = ValueType
+            Return c
+        End Function
 
         Public Overrides ReadOnly Property EditType As Type
             Get

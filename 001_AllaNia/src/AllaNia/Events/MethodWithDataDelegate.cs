@@ -1,5 +1,3 @@
-using Avalonia.Media;
-
 namespace AllaNia.Events
 {
    /// <summary>

@@ -5,7 +5,6 @@ using Avalonia.Markup.Xaml;
 using Avalonia.Media;
 using Avalonia.Media.Imaging;
 using Avalonia.Layout;
-using Bitmap = System.Drawing.Bitmap;
 using Avalonia;
 using Avalonia.Controls.Shapes;
 using Avalonia.Controls.Primitives;
@@ -46,7 +45,7 @@ namespace AllaNia.Views
             btnThicknessBox.Foreground = AppSettingsModel.DefaultButtonColor;
             
             var eraserThicknessBox = this.FindControl<Border>("eraserThicknessBox");
-            eraserThicknessBox.IsVisible = false;
+            eraserThicknessBox?.IsVisible = false;
 
             var shapeComboBox = this.FindControl<Border>("shapeComboBox");
             shapeComboBox.IsVisible = !shapeComboBox.IsVisible;
@@ -78,7 +77,7 @@ namespace AllaNia.Views
             btnShapes.Foreground = AppSettingsModel.DefaultButtonColor;
             
             var eraserThicknessBox = this.FindControl<Border>("eraserThicknessBox");
-            eraserThicknessBox.IsVisible = false;
+            eraserThicknessBox?.IsVisible = false;
 
             var thicknessBox = this.FindControl<Border>("thicknessBox");
             thicknessBox.IsVisible = !thicknessBox.IsVisible;
