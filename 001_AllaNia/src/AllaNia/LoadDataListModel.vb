@@ -56,6 +56,9 @@ Public Class AddlDocDtlsModel
     Public Property Docs As String
     Public Property Info As String
 End Class
+''' <summary>The document's period (the e-invoice's DocPerdDtls); nothing fills it yet.</summary>
+Public Class DocPerdDtlsModel
+End Class
 Public Class PrecDocDtlsModel
     Public Property InvNo As String
     Public Property InvDt As String
