@@ -266,9 +266,9 @@ Namespace AxProject1
         ''' (1 dd/mm/yyyy, 2 dd/mm/yy, 3 mm/yyyy, 4 mm/yy, 5 hh:mm, 6 hh:mm:ss, 7 numeric with
         ''' decimals, 8 whole number, 9 general text), the longest text typed and the decimals.
         ''' </summary>
-        Public Sub ColFormat(ByVal col As Integer, ByVal format As Integer, Optional ByVal width As Integer = 0, Optional ByVal decimals As Integer = 0)
-            m_Format(col) = New Integer() {format, width, decimals}
-            If (format = 7 OrElse format = 8) AndAlso Not m_Align.ContainsKey(col) Then m_Align(col) = 7
+        Public Sub ColFormat(ByVal col As Integer, ByVal Format As Integer, Optional ByVal Length As Integer = 0, Optional ByVal Noofdecplace As Integer = 0)
+            m_Format(col) = New Integer() {Format, Length, Noofdecplace}
+            If (Format = 7 OrElse Format = 8) AndAlso Not m_Align.ContainsKey(col) Then m_Align(col) = 7
             ApplyColumn(col)
         End Sub
 
