@@ -24,8 +24,8 @@ Public Class ServiceTests
                                              If s Is Nothing OrElse Not s.Visible Then Return
                                              pick.Stop()
                                              rows = s.DgvSearch.RowCount
-                                             ' Enter in the search box picks the focused row.
-                                             GetType(Search_FrmNew).GetMethod("TxtSearch_KeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(s, New Object() {s.TxtSearch, New KeyEventArgs(Keys.Enter)})
+                                             ' Enter on the grid picks the focused row.
+                                             GetType(Search_FrmNew).GetMethod("DgvSearch_KeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(s, New Object() {s.DgvSearch, New KeyEventArgs(Keys.Enter)})
                                          End Sub
                    pick.Start()
                    m_SrchBranch(box)

@@ -14,13 +14,15 @@ Public NotInheritable Class Ui
     Private Shared Started As Boolean
     Public Shared ReadOnly Messages As New List(Of String)
 
-    Shared Sub New()
+    Private Shared Sub EnsureThread()
+        If Marshal IsNot Nothing Then Return
         Dim t As New Thread(Sub()
-                                Marshal = New Control()
-                                Dim h = Marshal.Handle
+                                Dim c As New Control()
+                                Dim h = c.Handle
                                 Dim answer As New System.Windows.Forms.Timer With {.Interval = 100}
                                 AddHandler answer.Tick, AddressOf AnswerMessageBoxes
                                 answer.Start()
+                                Marshal = c
                                 Ready.Set()
                                 Application.Run()
                             End Sub)
@@ -46,6 +48,7 @@ Public NotInheritable Class Ui
     ''' <summary>Runs body on the UI thread; an exception there fails the test.</summary>
     Public Shared Sub Run(body As Action)
         Dim err As Exception = Nothing
+        EnsureThread()
         Marshal.Invoke(New MethodInvoker(Sub()
                                              Try
                                                  If Not Started Then

@@ -11,11 +11,6 @@ Partial Public Class MainFormOLD
     ''' <summary>
     ''' This report opens on the item's own Click, not through a parent DropDownItemClicked.
     ''' </summary>
-    Private Sub Un_Adjusted_Payments_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Un_Adjusted_Payments.Click
-        Dim M As New UnAdjPay
-        M.MdiParent = Me
-        M.Show()
-    End Sub
 
     Private Sub Un_Adjusted_Payments_DropDownItemClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs) Handles Un_Adjusted_Payments.DropDownItemClicked
 
@@ -38,11 +33,6 @@ Partial Public Class MainFormOLD
     End Sub
 
 
-    Private Sub OutstandingPaymentToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OutstandingPaymentToolStripMenuItem.Click
-        Dim M As New OutPayNew
-        M.MdiParent = Me
-        M.Show()
-    End Sub
 
     Private Sub TrnMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrnMenu.Click
 
@@ -69,23 +59,8 @@ Partial Public Class MainFormOLD
 
     End Sub
 
-    Private Sub Outstanding_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Outstanding.Click
-        Dim M As New OutNew
-        M.MdiParent = Me
-        M.Show()
-    End Sub
 
-    Private Sub Unadjusted_Receipt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Unadjusted_Receipt.Click
-        Dim M As New UnAdjRct
-        M.MdiParent = Me
-        M.Show()
-    End Sub
 
-    Private Sub PaymentStatementToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PaymentStatementToolStripMenuItem.Click
-        Dim M As New SupPayNew
-        M.MdiParent = Me
-        M.Show()
-    End Sub
 
     Private Sub Account_Master_List_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Account_Master_List.Click
 
@@ -148,11 +123,6 @@ Partial Public Class MainFormOLD
         M.Show()
     End Sub
 
-    Private Sub SalesReturnToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalesReturnToolStripMenuItem.Click
-        Dim M As New CreditNote
-        M.MdiParent = Me
-        M.Show()
-    End Sub
 
     Private Sub Sales_Man_Wise_Details_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Sales_Man_Wise_Details.Click
         Dim M As New RepSales
@@ -168,13 +138,6 @@ Partial Public Class MainFormOLD
         M.Show()
     End Sub
 
-    Private Sub ReorderingToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReorderingToolStripMenuItem.Click
-        Dim M As New Indent
-        ' DirectCast to the base types means MdiParent and Show bind to Form and Control. Any
-        ' member of the same name that Indent declares with Shadows is bypassed.
-        DirectCast(M, System.Windows.Forms.Form).MdiParent = Me
-        DirectCast(M, System.Windows.Forms.Control).Show()
-    End Sub
 
     Private Sub Stock_Statement_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Stock_Statement.Click
 
@@ -208,17 +171,7 @@ Partial Public Class MainFormOLD
         M.Show()
     End Sub
 
-    Private Sub Quotation_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Quotation.Click
-        Dim M As New QUOTE
-        M.MdiParent = Me
-        M.Show()
-    End Sub
 
-    Private Sub LPOToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LPO.Click
-        Dim M As New LPONEW
-        M.MdiParent = Me
-        M.Show()
-    End Sub
 
     Private Sub Product_Info_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Product_Info.Click
         Dim M As New Pquery

@@ -7,14 +7,6 @@ Partial Public Class MainFormOLD
     ''' then Show. Each click builds a fresh instance, so clicking an entry twice opens two
     ''' independent child windows of the same kind.
     ''' </summary>
-    Private Sub Agewise_Outstanding_Click(sender As Object, e As EventArgs) Handles Agewise_Outstanding.Click
-        Dim New_Agewise_outstanding As New AgeOutNew()
-        ' MdiParent must be assigned before Show so the form opens inside this window rather than
-        ' as a separate top-level window. Setting it throws ArgumentException unless this form has
-        ' IsMdiContainer set.
-        New_Agewise_outstanding.MdiParent = Me
-        New_Agewise_outstanding.Show()
-    End Sub
     Private Sub Bill_Wise_GP_Click(sender As Object, e As EventArgs) Handles Bill_Wise_GP.Click
         Dim Newbillwisegpfrm As New GpBil
         Newbillwisegpfrm.MdiParent = Me
@@ -59,16 +51,6 @@ Partial Public Class MainFormOLD
         newbarcodefrm.Show()
     End Sub
     Private Sub AcPurchase_Return_Register_Click(sender As Object, e As EventArgs) Handles AcPurchase_Return_Register.Click
-    End Sub
-    Private Sub IssueForRentToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles IssueForRentToolStripMenuItem.Click
-        Dim Rentissfrm As New RentIssue
-        Rentissfrm.MdiParent = Me
-        Rentissfrm.Show()
-    End Sub
-    Private Sub RentalReturnToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RentalReturnToolStripMenuItem.Click
-        Dim Rentretfrm As New RentReturn
-        Rentretfrm.MdiParent = Me
-        Rentretfrm.Show()
     End Sub
     Private Sub Narration_Ledger_Click(sender As Object, e As EventArgs) Handles Narration_Ledger.Click
     End Sub
@@ -116,11 +98,6 @@ Partial Public Class MainFormOLD
     ''' The Handles clause, not the method name, decides which menu item this runs for. Renaming the
     ''' method changes nothing, and renaming PDC_Out_Register breaks the wiring.
     ''' </summary>
-    Private Sub PDCOutRegisterToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PDC_Out_Register.Click
-        Dim new_pdc_out_reg_frm As New PDCOutreg()
-        new_pdc_out_reg_frm.MdiParent = Me
-        new_pdc_out_reg_frm.Show()
-    End Sub
     Private Sub Branchwise_Journal_Voucher_MCR_Click(sender As Object, e As EventArgs) Handles Branchwise_Journal_Voucher_MCR.Click
     End Sub
     ''' <summary>
@@ -165,15 +142,6 @@ Partial Public Class MainFormOLD
     ''' Delivery-challan-to-invoice is the only entry that prepares a control on the child form
     ''' before showing it.
     ''' </summary>
-    Private Sub DctoInv_Click(sender As Object, e As EventArgs) Handles DctoInv.Click
-        Dim n As New DCtoInv()
-        n.MdiParent = Me
-        ' This runs before Show, so the first entry of CmbBtyp is already selected when the form
-        ' loads. Setting SelectedIndex to 0 throws ArgumentOutOfRangeException if the combo has no
-        ' items yet. It also raises SelectedIndexChanged before the form's Load event.
-        n.CmbBtyp.SelectedIndex = 0
-        n.Show()
-    End Sub
     Private Sub MenuStrip_ItemClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs) Handles MenuStrip.ItemClicked
     End Sub
     Private Sub DcReturn_Click(sender As Object, e As EventArgs) Handles DcReturn.Click
@@ -187,11 +155,6 @@ Partial Public Class MainFormOLD
     ''' As with Passbook, the BillEdit field is the menu item, and the BillEdit instance built here
     ''' is the child window.
     ''' </summary>
-    Private Sub BillEdit_Click(sender As Object, e As EventArgs) Handles BillEdit.Click
-        Dim n As New BillEdit()
-        n.MdiParent = Me
-        n.Show()
-    End Sub
     Private Sub Purchase_Register_Click_1(sender As Object, e As EventArgs) Handles Purchase_Register.Click
     End Sub
     Private Sub PendingDc_Click(sender As Object, e As EventArgs) Handles PendingDc.Click

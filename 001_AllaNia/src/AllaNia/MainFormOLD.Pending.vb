@@ -768,5 +768,131 @@ Partial Public Class MainFormOLD
         n.Show()
     End Sub
 
+    ' from MainFormOLD.2.vb: Patch
+    Private Sub ArrangeIconsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ArrangeIconsToolStripMenuItem.Click
+        ' This entry and a double-click on the main window both call Patch.Show(), so any change
+        ' to how the update window opens should be made in both places.
+        Patch.Show()
+    End Sub
+
+    ' from MainFormOLD.2.vb: Patch
+    Private Sub Mainform_DoubleClick(sender As Object, e As EventArgs) Handles Me.DoubleClick
+        Patch.Show()
+    End Sub
+
+    ' from MainFormOLD.4.vb: UnAdjPay
+    Private Sub Un_Adjusted_Payments_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Un_Adjusted_Payments.Click
+        Dim M As New UnAdjPay
+        M.MdiParent = Me
+        M.Show()
+    End Sub
+
+    ' from MainFormOLD.4.vb: OutPayNew
+    Private Sub OutstandingPaymentToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OutstandingPaymentToolStripMenuItem.Click
+        Dim M As New OutPayNew
+        M.MdiParent = Me
+        M.Show()
+    End Sub
+
+    ' from MainFormOLD.4.vb: OutNew
+    Private Sub Outstanding_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Outstanding.Click
+        Dim M As New OutNew
+        M.MdiParent = Me
+        M.Show()
+    End Sub
+
+    ' from MainFormOLD.4.vb: UnAdjRct
+    Private Sub Unadjusted_Receipt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Unadjusted_Receipt.Click
+        Dim M As New UnAdjRct
+        M.MdiParent = Me
+        M.Show()
+    End Sub
+
+    ' from MainFormOLD.4.vb: SupPayNew
+    Private Sub PaymentStatementToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PaymentStatementToolStripMenuItem.Click
+        Dim M As New SupPayNew
+        M.MdiParent = Me
+        M.Show()
+    End Sub
+
+    ' from MainFormOLD.4.vb: CreditNote
+    Private Sub SalesReturnToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalesReturnToolStripMenuItem.Click
+        Dim M As New CreditNote
+        M.MdiParent = Me
+        M.Show()
+    End Sub
+
+    ' from MainFormOLD.4.vb: Indent
+    Private Sub ReorderingToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReorderingToolStripMenuItem.Click
+        Dim M As New Indent
+        ' DirectCast to the base types means MdiParent and Show bind to Form and Control. Any
+        ' member of the same name that Indent declares with Shadows is bypassed.
+        DirectCast(M, System.Windows.Forms.Form).MdiParent = Me
+        DirectCast(M, System.Windows.Forms.Control).Show()
+    End Sub
+
+    ' from MainFormOLD.4.vb: QUOTE
+    Private Sub Quotation_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Quotation.Click
+        Dim M As New QUOTE
+        M.MdiParent = Me
+        M.Show()
+    End Sub
+
+    ' from MainFormOLD.4.vb: LPONEW
+    Private Sub LPOToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LPO.Click
+        Dim M As New LPONEW
+        M.MdiParent = Me
+        M.Show()
+    End Sub
+
+    ' from MainFormOLD.5.vb: AgeOutNew
+    Private Sub Agewise_Outstanding_Click(sender As Object, e As EventArgs) Handles Agewise_Outstanding.Click
+        Dim New_Agewise_outstanding As New AgeOutNew()
+        ' MdiParent must be assigned before Show so the form opens inside this window rather than
+        ' as a separate top-level window. Setting it throws ArgumentException unless this form has
+        ' IsMdiContainer set.
+        New_Agewise_outstanding.MdiParent = Me
+        New_Agewise_outstanding.Show()
+    End Sub
+
+    ' from MainFormOLD.5.vb: RentIssue
+    Private Sub IssueForRentToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles IssueForRentToolStripMenuItem.Click
+        Dim Rentissfrm As New RentIssue
+        Rentissfrm.MdiParent = Me
+        Rentissfrm.Show()
+    End Sub
+
+    ' from MainFormOLD.5.vb: RentReturn
+    Private Sub RentalReturnToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RentalReturnToolStripMenuItem.Click
+        Dim Rentretfrm As New RentReturn
+        Rentretfrm.MdiParent = Me
+        Rentretfrm.Show()
+    End Sub
+
+    ' from MainFormOLD.5.vb: PDCOutreg
+    Private Sub PDCOutRegisterToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PDC_Out_Register.Click
+        Dim new_pdc_out_reg_frm As New PDCOutreg()
+        new_pdc_out_reg_frm.MdiParent = Me
+        new_pdc_out_reg_frm.Show()
+    End Sub
+
+    ' from MainFormOLD.5.vb: DCtoInv
+    Private Sub DctoInv_Click(sender As Object, e As EventArgs) Handles DctoInv.Click
+        Dim n As New DCtoInv()
+        n.MdiParent = Me
+        ' This runs before Show, so the first entry of CmbBtyp is already selected when the form
+        ' loads. Setting SelectedIndex to 0 throws ArgumentOutOfRangeException if the combo has no
+        ' items yet. It also raises SelectedIndexChanged before the form's Load event.
+        n.CmbBtyp.SelectedIndex = 0
+        n.Show()
+    End Sub
+
+    ' from MainFormOLD.5.vb: BillEdit
+    Private Sub BillEdit_Click(sender As Object, e As EventArgs) Handles BillEdit.Click
+        Dim n As New BillEdit()
+        n.MdiParent = Me
+        n.Show()
+    End Sub
+
 End Class
 End Namespace

@@ -148,17 +148,6 @@ Partial Public Class Mainform
 
     End Sub
 
-    Private Sub MOHBarcodeToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BranchwiseJvmcr.Click
-        ' Runs for BranchwiseJvmcr clicks, guarded by isOpened like the other branchwise vouchers.
-        If IsOpened(BRJVMCRXgrid) Then
-
-        Else
-            Dim barcode_printing As BRJVMCRXgrid
-            barcode_printing = New BRJVMCRXgrid
-            barcode_printing.MdiParent = Me
-            barcode_printing.Show()
-        End If
-    End Sub
 
     Private Sub UploadPurchaseReturnToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles pdcout.Click
         ' Runs for pdcout clicks. A new PDCOut window opens on every click.
@@ -200,60 +189,16 @@ Partial Public Class Mainform
 
     End Sub
 
-    Private Sub daybook_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles daybook.Click
-        Dim form As New DaybookNew
-        form.MdiParent = Me
-        form.Show()
-    End Sub
-
-    Private Sub Ledger_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Ledger.Click
-        Dim form As New LedgerNew
-        form.MdiParent = Me
-        form.Show()
-
-    End Sub
 
 
 
-    Private Sub OutstandingPaymentToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OutstandingPaymentToolStripMenuItem.Click
-        Dim form As New OutPayNew
-
-        form.MdiParent = Me
-        form.Show()
-    End Sub
-
-    Private Sub PaymentStatementToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PaymentStatementToolStripMenuItem.Click
-        Dim form As New SupPayNew
-        form.MdiParent = Me
-        form.Show()
-    End Sub
-
-    Private Sub UnadjustedPaymentToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UnadjustedPaymentToolStripMenuItem.Click
-        Dim FORM As New UnAdjPay
-        FORM.MdiParent = Me
-        FORM.Show()
-    End Sub
-
-    Private Sub OutstandingToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OutstandingToolStripMenuItem.Click
-        Dim form As New OutNew
 
 
-        form.MdiParent = Me
-        form.Show()
-    End Sub
-
-    Private Sub AgewiseOutstandingToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AgewiseOutstandingToolStripMenuItem.Click
-        Dim form As New AgeOutNew
-        form.MdiParent = Me
-        form.Show()
-    End Sub
 
 
-    Private Sub UnadjustedReceiptToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UnadjustedReceiptToolStripMenuItem.Click
-        Dim form As New UnAdjRct
-        form.MdiParent = Me
-        form.Show()
-    End Sub
+
+
+
 
 
 
@@ -262,62 +207,16 @@ Partial Public Class Mainform
 
 
 
-    Private Sub SchedulesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SchedulesToolStripMenuItem.Click
-        Dim form As New SCHNew
-        form.MdiParent = Me
-        form.Show()
-    End Sub
 
 
 
-    Private Sub SalesRegisterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalesRegisterToolStripMenuItem.Click
-        ' This is the accounts sales register. SalesRegisterToolStripMenuItem1 is a separate item
-        ' that opens SalesRegisterNew.
-        Dim form As New AcSalesRegNew
-        form.MdiParent = Me
-        form.Show()
-    End Sub
-
-    Private Sub SalesreturnREgister_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalesreturnREgister.Click
-        ' Accounts sales return register, separate from SalesRetRegisterNew.
-        Dim form As New AcSalesRetRegNew
-        form.MdiParent = Me
-        form.Show()
-    End Sub
-
-    Private Sub Purchaseregsiter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Purchaseregsiter.Click
-        ' Accounts purchase register, separate from PurchaseRegNew in the purchase reports.
-        Dim form As New AcPurRegNew
-        form.MdiParent = Me
-        form.Show()
-    End Sub
-
-    Private Sub PurchaseRegturnREg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PurchaseRegturnREg.Click
-        ' Accounts purchase return register, separate from PurchaseRetReg.
-        Dim form As New AcPretRegNew
-
-        form.MdiParent = Me
-        form.Show()
-    End Sub
-
-    Private Sub Narled_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Narled.Click
-        Dim form As New NarLedNew
-        form.MdiParent = Me
-        form.Show()
-    End Sub
 
 
 
-    Private Sub Intsta_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Intsta.Click
-        Dim form As New IntSta
-        form.MdiParent = Me
-        form.Show()
-    End Sub
-    Private Sub PDCOutRegisterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PDCOutRegisterToolStripMenuItem.Click
-        Dim form As New PDCOutreg
-        form.MdiParent = Me
-        form.Show()
-    End Sub
+
+
+
+
 
 
     Private Sub ProductMasterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProductMasterToolStripMenuItem.Click
@@ -344,62 +243,16 @@ Partial Public Class Mainform
         form.Show()
     End Sub
 
-    Private Sub GRNEntryToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GRNEntryToolStripMenuItem.Click
-        ' GRN entry is entered through the Purchase form.
-        Dim form As New Purchase
-        form.MdiParent = Me
-        form.Show()
-    End Sub
-    Private Sub BillingToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BillingToolStripMenuItem.Click
-        Dim form As New Billing
-        form.MdiParent = Me
-        ' Billing mode uses index 0 and keeps the caption from the designer. Only the DC and
-        ' branch transfer entries overwrite LblCaption.
-        form.CmbBtyp.SelectedIndex = 0
-        form.Show()
-    End Sub
 
-    Private Sub DCToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DCToolStripMenuItem.Click
-        Dim form As New Billing
-        form.MdiParent = Me
-        ' Billing serves three modes chosen by CmbBtyp: index 0 is billing, 1 is branch transfer
-        ' and 2 is DC. The index is set before Show, so the combo already holds it when the form's
-        ' Load runs. An index at or beyond the combo's item count throws
-        ' ArgumentOutOfRangeException.
-        form.CmbBtyp.SelectedIndex = 2
-        form.LblCaption.Text = "DC"
-        form.Show()
-    End Sub
     Private Sub DCReturnToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DCReturnToolStripMenuItem.Click
         Dim form As New DCReturn
         form.MdiParent = Me
         form.Show()
     End Sub
 
-    Private Sub DCToInvoiceToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DCToInvoiceToolStripMenuItem.Click
-        ' Opens DCtoInv, one new window per click.
-        Dim form As New DCtoInv
-        form.MdiParent = Me
-        form.Show()
-    End Sub
 
 
-    Private Sub BranchTransferToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BranchTransfer.Click
-        Dim form As New Billing
-        form.MdiParent = Me
-        ' Branch transfer mode of the shared Billing form. The caption is changed here so the user
-        ' can tell this window apart from plain billing.
-        form.CmbBtyp.SelectedIndex = 1
-        form.LblCaption.Text = "BRANCH TRANSFER"
-        form.Show()
-    End Sub
 
-    Private Sub SalesReturnToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalesReturnToolStripMenuItem.Click
-        ' Sales return is entered through the CreditNote form.
-        Dim form As New CreditNote
-        form.MdiParent = Me
-        form.Show()
-    End Sub
 
 
     Private Sub PurchaseReturnToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PurchaseReturnToolStripMenuItem.Click
@@ -408,18 +261,6 @@ Partial Public Class Mainform
         form.Show()
     End Sub
 
-    Private Sub LPOToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LPOToolStripMenuItem.Click
-        ' The LPO menu opens LPONEW.
-        Dim form As New LPONEW
-        form.MdiParent = Me
-        form.Show()
-    End Sub
-    Private Sub BranchIndentToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BranchIndentToolStripMenuItem.Click
-        ' Branch indent opens the Indent form.
-        Dim form As New Indent
-        form.MdiParent = Me
-        form.Show()
-    End Sub
 
     Private Sub BranchRequestToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         ' Opens DownloadOrder as a child window. A new window is created on every call.
@@ -428,12 +269,6 @@ Partial Public Class Mainform
         form.Show()
     End Sub
 
-    Private Sub QuotationToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles QuotationToolStripMenuItem.Click
-        ' Opens QUOTE. Repeated clicks open separate quotation windows.
-        Dim form As New QUOTE
-        form.MdiParent = Me
-        form.Show()
-    End Sub
 
 
 
@@ -557,17 +392,7 @@ Partial Public Class Mainform
         form.Show()
     End Sub
 
-    Private Sub RentalIssueToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RentalIssueToolStripMenuItem.Click
-        Dim form As New RentIssue
-        form.MdiParent = Me
-        form.Show()
-    End Sub
 
-    Private Sub RentalReturnToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RentalReturnToolStripMenuItem.Click
-        Dim form As New RentReturn
-        form.MdiParent = Me
-        form.Show()
-    End Sub
 
     Private Sub ProductInfoToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProductInfoToolStripMenuItem.Click
         ' The product info menu opens Pquery.

@@ -44,11 +44,6 @@ Partial Public Class Mainform
         ds.Show()
     End Sub
 
-    Private Sub BillEditToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BillEditToolStripMenuItem.Click
-        Dim EB As New BillEdit
-        EB.MdiParent = Me
-        EB.Show()
-    End Sub
 
 
     Private Sub JobInwardToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles JobInwardToolStripMenuItem.Click
@@ -243,11 +238,6 @@ Partial Public Class Mainform
         co.Show()
     End Sub
 
-    Private Sub ReToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReToolStripMenuItem.Click
-        Dim f As New RFP
-        f.MdiParent = Me
-        f.Show()
-    End Sub
 
 
     Private Sub JobEntryToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles JobEntryToolStripMenuItem.Click
@@ -256,17 +246,7 @@ Partial Public Class Mainform
         j.Show()
     End Sub
 
-    Private Sub JobIssueToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles JobIssueToolStripMenuItem.Click
-        Dim JI As New JOBISSUE
-        JI.MdiParent = Me
-        JI.Show()
-    End Sub
 
-    Private Sub JobBillingToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles JobBillingToolStripMenuItem.Click
-        Dim jbill As New JOBBILL
-        jbill.MdiParent = Me
-        jbill.Show()
-    End Sub
 
     Private Sub JobRegisterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles JobRegisterToolStripMenuItem.Click
         Dim j As New JobRegister
@@ -349,11 +329,6 @@ Partial Public Class Mainform
     End Sub
 
 
-    Private Sub POSBillingToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles POSBillingToolStripMenuItem.Click
-        Dim frm1 As New POSNEW
-        frm1.MdiParent = Me
-        frm1.Show()
-    End Sub
 
 
 
@@ -374,18 +349,7 @@ Partial Public Class Mainform
 
     End Sub
 
-    Private Sub GSTR1B2BToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GSTR1B2BToolStripMenuItem.Click
-        Dim ds As New GSTR1B2B
-        ds.MdiParent = Me
-        ds.Show()
 
-    End Sub
-
-    Private Sub GSTR1B2CSToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GSTR1B2CSToolStripMenuItem.Click
-        Dim ds As New GSTR1B2CS
-        ds.MdiParent = Me
-        ds.Show()
-    End Sub
 
 
 
@@ -395,11 +359,6 @@ Partial Public Class Mainform
         frm1.Show()
     End Sub
 
-    Private Sub PatchToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PatchToolStripMenuItem.Click
-        Dim frm1 As New Patch
-        frm1.MdiParent = Me
-        frm1.Show()
-    End Sub
 
 
 

@@ -914,5 +914,309 @@ Partial Public Class Mainform
         C.Show()
     End Sub
 
+    ' from Mainform.2.vb: Paymentvoucher
+    Private Sub RedoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Payment_Voucher.Click
+        If isOpened(Paymentvoucher) Then
+
+        Else
+            ' The status text is set only when a new payment voucher opens. Nothing in this form
+            ' clears it afterwards except Load.
+            ToolStripStatusLabel1.Text = "                           F5-Cash Draw Open   "
+            Dim Lobj As New Paymentvoucher
+            Lobj.MdiParent = Me
+            Lobj.Show()
+
+        End If
+
+    End Sub
+
+    ' from Mainform.4.vb: BRJVMCRXgrid
+    Private Sub MOHBarcodeToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BranchwiseJvmcr.Click
+        ' Runs for BranchwiseJvmcr clicks, guarded by isOpened like the other branchwise vouchers.
+        If IsOpened(BRJVMCRXgrid) Then
+
+        Else
+            Dim barcode_printing As BRJVMCRXgrid
+            barcode_printing = New BRJVMCRXgrid
+            barcode_printing.MdiParent = Me
+            barcode_printing.Show()
+        End If
+    End Sub
+
+    ' from Mainform.4.vb: DaybookNew
+    Private Sub daybook_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles daybook.Click
+        Dim form As New DaybookNew
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    ' from Mainform.4.vb: LedgerNew
+    Private Sub Ledger_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Ledger.Click
+        Dim form As New LedgerNew
+        form.MdiParent = Me
+        form.Show()
+
+    End Sub
+
+    ' from Mainform.4.vb: OutPayNew
+    Private Sub OutstandingPaymentToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OutstandingPaymentToolStripMenuItem.Click
+        Dim form As New OutPayNew
+
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    ' from Mainform.4.vb: SupPayNew
+    Private Sub PaymentStatementToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PaymentStatementToolStripMenuItem.Click
+        Dim form As New SupPayNew
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    ' from Mainform.4.vb: UnAdjPay
+    Private Sub UnadjustedPaymentToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UnadjustedPaymentToolStripMenuItem.Click
+        Dim FORM As New UnAdjPay
+        FORM.MdiParent = Me
+        FORM.Show()
+    End Sub
+
+    ' from Mainform.4.vb: OutNew
+    Private Sub OutstandingToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OutstandingToolStripMenuItem.Click
+        Dim form As New OutNew
+
+
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    ' from Mainform.4.vb: AgeOutNew
+    Private Sub AgewiseOutstandingToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AgewiseOutstandingToolStripMenuItem.Click
+        Dim form As New AgeOutNew
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    ' from Mainform.4.vb: UnAdjRct
+    Private Sub UnadjustedReceiptToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UnadjustedReceiptToolStripMenuItem.Click
+        Dim form As New UnAdjRct
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    ' from Mainform.4.vb: SCHNew
+    Private Sub SchedulesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SchedulesToolStripMenuItem.Click
+        Dim form As New SCHNew
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    ' from Mainform.4.vb: AcSalesRegNew
+    Private Sub SalesRegisterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalesRegisterToolStripMenuItem.Click
+        ' This is the accounts sales register. SalesRegisterToolStripMenuItem1 is a separate item
+        ' that opens SalesRegisterNew.
+        Dim form As New AcSalesRegNew
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    ' from Mainform.4.vb: AcSalesRetRegNew
+    Private Sub SalesreturnREgister_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalesreturnREgister.Click
+        ' Accounts sales return register, separate from SalesRetRegisterNew.
+        Dim form As New AcSalesRetRegNew
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    ' from Mainform.4.vb: AcPurRegNew
+    Private Sub Purchaseregsiter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Purchaseregsiter.Click
+        ' Accounts purchase register, separate from PurchaseRegNew in the purchase reports.
+        Dim form As New AcPurRegNew
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    ' from Mainform.4.vb: AcPretRegNew
+    Private Sub PurchaseRegturnREg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PurchaseRegturnREg.Click
+        ' Accounts purchase return register, separate from PurchaseRetReg.
+        Dim form As New AcPretRegNew
+
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    ' from Mainform.4.vb: NarLedNew
+    Private Sub Narled_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Narled.Click
+        Dim form As New NarLedNew
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    ' from Mainform.4.vb: IntSta
+    Private Sub Intsta_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Intsta.Click
+        Dim form As New IntSta
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    ' from Mainform.4.vb: PDCOutreg
+    Private Sub PDCOutRegisterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PDCOutRegisterToolStripMenuItem.Click
+        Dim form As New PDCOutreg
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    ' from Mainform.4.vb: Purchase
+    Private Sub GRNEntryToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GRNEntryToolStripMenuItem.Click
+        ' GRN entry is entered through the Purchase form.
+        Dim form As New Purchase
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    ' from Mainform.4.vb: Billing
+    Private Sub BillingToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BillingToolStripMenuItem.Click
+        Dim form As New Billing
+        form.MdiParent = Me
+        ' Billing mode uses index 0 and keeps the caption from the designer. Only the DC and
+        ' branch transfer entries overwrite LblCaption.
+        form.CmbBtyp.SelectedIndex = 0
+        form.Show()
+    End Sub
+
+    ' from Mainform.4.vb: Billing
+    Private Sub DCToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DCToolStripMenuItem.Click
+        Dim form As New Billing
+        form.MdiParent = Me
+        ' Billing serves three modes chosen by CmbBtyp: index 0 is billing, 1 is branch transfer
+        ' and 2 is DC. The index is set before Show, so the combo already holds it when the form's
+        ' Load runs. An index at or beyond the combo's item count throws
+        ' ArgumentOutOfRangeException.
+        form.CmbBtyp.SelectedIndex = 2
+        form.LblCaption.Text = "DC"
+        form.Show()
+    End Sub
+
+    ' from Mainform.4.vb: DCtoInv
+    Private Sub DCToInvoiceToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DCToInvoiceToolStripMenuItem.Click
+        ' Opens DCtoInv, one new window per click.
+        Dim form As New DCtoInv
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    ' from Mainform.4.vb: Billing
+    Private Sub BranchTransferToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BranchTransfer.Click
+        Dim form As New Billing
+        form.MdiParent = Me
+        ' Branch transfer mode of the shared Billing form. The caption is changed here so the user
+        ' can tell this window apart from plain billing.
+        form.CmbBtyp.SelectedIndex = 1
+        form.LblCaption.Text = "BRANCH TRANSFER"
+        form.Show()
+    End Sub
+
+    ' from Mainform.4.vb: CreditNote
+    Private Sub SalesReturnToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalesReturnToolStripMenuItem.Click
+        ' Sales return is entered through the CreditNote form.
+        Dim form As New CreditNote
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    ' from Mainform.4.vb: LPONEW
+    Private Sub LPOToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LPOToolStripMenuItem.Click
+        ' The LPO menu opens LPONEW.
+        Dim form As New LPONEW
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    ' from Mainform.4.vb: Indent
+    Private Sub BranchIndentToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BranchIndentToolStripMenuItem.Click
+        ' Branch indent opens the Indent form.
+        Dim form As New Indent
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    ' from Mainform.4.vb: QUOTE
+    Private Sub QuotationToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles QuotationToolStripMenuItem.Click
+        ' Opens QUOTE. Repeated clicks open separate quotation windows.
+        Dim form As New QUOTE
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    ' from Mainform.4.vb: RentIssue
+    Private Sub RentalIssueToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RentalIssueToolStripMenuItem.Click
+        Dim form As New RentIssue
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    ' from Mainform.4.vb: RentReturn
+    Private Sub RentalReturnToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RentalReturnToolStripMenuItem.Click
+        Dim form As New RentReturn
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    ' from Mainform.5.vb: BillEdit
+    Private Sub BillEditToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BillEditToolStripMenuItem.Click
+        Dim EB As New BillEdit
+        EB.MdiParent = Me
+        EB.Show()
+    End Sub
+
+    ' from Mainform.5.vb: RFP
+    Private Sub ReToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReToolStripMenuItem.Click
+        Dim f As New RFP
+        f.MdiParent = Me
+        f.Show()
+    End Sub
+
+    ' from Mainform.5.vb: JOBISSUE
+    Private Sub JobIssueToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles JobIssueToolStripMenuItem.Click
+        Dim JI As New JOBISSUE
+        JI.MdiParent = Me
+        JI.Show()
+    End Sub
+
+    ' from Mainform.5.vb: JOBBILL
+    Private Sub JobBillingToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles JobBillingToolStripMenuItem.Click
+        Dim jbill As New JOBBILL
+        jbill.MdiParent = Me
+        jbill.Show()
+    End Sub
+
+    ' from Mainform.5.vb: POSNEW
+    Private Sub POSBillingToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles POSBillingToolStripMenuItem.Click
+        Dim frm1 As New POSNEW
+        frm1.MdiParent = Me
+        frm1.Show()
+    End Sub
+
+    ' from Mainform.5.vb: GSTR1B2B
+    Private Sub GSTR1B2BToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GSTR1B2BToolStripMenuItem.Click
+        Dim ds As New GSTR1B2B
+        ds.MdiParent = Me
+        ds.Show()
+
+    End Sub
+
+    ' from Mainform.5.vb: GSTR1B2CS
+    Private Sub GSTR1B2CSToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GSTR1B2CSToolStripMenuItem.Click
+        Dim ds As New GSTR1B2CS
+        ds.MdiParent = Me
+        ds.Show()
+    End Sub
+
+    ' from Mainform.5.vb: Patch
+    Private Sub PatchToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PatchToolStripMenuItem.Click
+        Dim frm1 As New Patch
+        frm1.MdiParent = Me
+        frm1.Show()
+    End Sub
+
 End Class
 End Namespace
