@@ -36,6 +36,11 @@ Module Program
         Dim Status As Integer = 200
         Try
             If Ctx.Request.HttpMethod <> "POST" Then
+                Reply = Translate.Answer(Ctx.Request.Url.AbsolutePath, Ctx.Request.QueryString)
+                If Reply IsNot Nothing Then
+                    Send(Ctx, 200, "application/json; charset=utf-8", Reply)
+                    Return
+                End If
                 Reply = "DBService stand-in: POST SOAP 1.1 requests to this address."
                 Send(Ctx, 200, "text/plain; charset=utf-8", Reply)
                 Return

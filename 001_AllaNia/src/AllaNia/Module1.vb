@@ -885,9 +885,9 @@ L0:
         Try
             Dim url As String
             If stat = "fr" Then
-                url = "https://translate.googleapis.com/translate_a/single?client=gtx&sl=en&tl=" & stat & "&dt=t&q=" & Trim(Text)
+                url = My.Settings.TranslateHost & "/translate_a/single?client=gtx&sl=en&tl=" & stat & "&dt=t&q=" & Trim(Text)
             Else
-                url = "http://www.google.com/transliterate/indic?tlqt=1&langpair=en|" & stat & "&text=" & Trim(Text)
+                url = My.Settings.TransliterateHost & "/transliterate/indic?tlqt=1&langpair=en|" & stat & "&text=" & Trim(Text)
             End If
             request = HttpWebRequest.Create(url)
             response = Nothing

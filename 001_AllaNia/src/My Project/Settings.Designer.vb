@@ -72,6 +72,24 @@ Namespace My
                 Return CType(Me("MasPwd"), String)
             End Get
         End Property
+
+        'The hosts of the translation and transliteration services Module1.ToArabic calls
+        '(here the stand-in in stubs/Translate, answered by the web-service stand-in's listener).
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),
+         Global.System.Configuration.DefaultSettingValueAttribute("http://127.0.0.1:8085")>
+        Public ReadOnly Property TranslateHost() As String
+            Get
+                Return CType(Me("TranslateHost"), String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),
+         Global.System.Configuration.DefaultSettingValueAttribute("http://127.0.0.1:8085")>
+        Public ReadOnly Property TransliterateHost() As String
+            Get
+                Return CType(Me("TransliterateHost"), String)
+            End Get
+        End Property
     End Class
 
     <Global.Microsoft.VisualBasic.HideModuleNameAttribute()>
