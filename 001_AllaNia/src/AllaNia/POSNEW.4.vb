@@ -183,7 +183,7 @@ Partial Public Class POSNEW
         Else
             NoPoleDisp = False
             If NoPoleDisp = True Then Exit Sub
-            With _SetForm
+            With Me
                 Sysc.PoleTyp = "0"
                 Sysc.PoleDispPort = m_Wsport
                 If Sysc.PoleTyp = "0" Then

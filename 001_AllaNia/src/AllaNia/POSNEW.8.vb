@@ -23,7 +23,7 @@ Partial Public Class POSNEW
     If Val(TxtSrpaycardno.Tag) = 0 Then MsgBox("Not found") : Exit Sub
 
     Dim adjid As String
-    adjid = AddPAYMENTPOS(srpayno, Val(TxtSrpaycardno.Tag), "SR", m_LogedinUser, m_couid)
+    adjid = BilldataFn.AddPAYMENTPOS(srpayno, Val(TxtSrpaycardno.Tag), "SR", m_LogedinUser, m_couid)
     FrSrpay.Visible = False
     PnlSub2.Visible = False
     Panelpaybuttons.Enabled = True
@@ -54,7 +54,7 @@ Partial Public Class POSNEW
     If Me.ActiveControl.Name = "CmdCloseHd" Then Exit Sub
 
     ' Results are read from Billdata after this call.
-    GetHdBalance(Trim(TxtHdBillno.Text), m_LogedinUser, Billdata)
+    BilldataFn.GetHdBalance(Trim(TxtHdBillno.Text), m_LogedinUser, Billdata)
     If Billdata.BillExists = False Then
       MsgBox("No pending")
       CmdCloseHd_Click(Me, e)
@@ -296,7 +296,7 @@ Partial Public Class POSNEW
     Billdata.CashPaid = Val(TxtCashPaidHd.Text)
     Billdata.Netamt = Val(LblHdAmount.Text)
     Billdata.Billno = Trim(TxtHdBillno.Text)
-    bilno = UpdateHD(Billdata)
+    bilno = BilldataFn.UpdateHD(Billdata)
     Panelpaybuttons.Enabled = True
     ' UpdateHD returns "OK" on success. Any other text is shown and the screen is kept without
     ' clearing the sale.
@@ -334,7 +334,7 @@ Partial Public Class POSNEW
     ' Same character 5 to 14 slice as the return-payment voucher. The third argument is 1 here and
     ' 2 for discount vouchers.
     adjno = Mid(TxtRedeem.Text, 5, 10)
-    Lblredeemed.Text = TransformN(GET_REDEEMEDFORADJUST(Trim(adjno), m_DefaultBranch, 1), 10, m_IDecpos)
+    Lblredeemed.Text = TransformN(BilldataFn.GET_REDEEMEDFORADJUST(Trim(adjno), m_DefaultBranch, 1), 10, m_IDecpos)
     ' Lets the voucher amount repaint before totals are recalculated.
     Application.DoEvents()
     ' With m_Counter "NO" cash paid is filled with the remainder. Bill 500, redeemed 100, return
@@ -407,7 +407,7 @@ Partial Public Class POSNEW
   Private Sub TxtDisvouno_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles TxtDisvouno.Validating
     Dim adjno As String
     adjno = Mid(TxtDisvouno.Text, 5, 10)
-    LblDisvouamt.Text = TransformN(GET_REDEEMEDFORADJUST(Trim(adjno), m_DefaultBranch, 2), 10, m_IDecpos)
+    LblDisvouamt.Text = TransformN(BilldataFn.GET_REDEEMEDFORADJUST(Trim(adjno), m_DefaultBranch, 2), 10, m_IDecpos)
     Application.DoEvents()
     If m_Counter = "NO" Then
       TxtCashPaid.Text = Val(LblBillamt.Text) - (Val(Lblredeemed.Text) + Val(LblRtn.Text) + Val(LblDisvouamt.Text))
