@@ -24,7 +24,7 @@ Partial Public Class QUOTE
                 ' An empty selection leaves the list hidden and loads nothing.
                 If Len(Trim(Hfil)) = 0 Then Exit Sub
 
-                Dim Xhold As New Xml.XmlDocument
+                Dim Xhold As New System.Xml.XmlDocument
                 ' With no resolver, external DTDs or entities referenced by the hold file are not
                 ' fetched while it loads.
                 Xhold.XmlResolver = Nothing
@@ -32,8 +32,8 @@ Partial Public Class QUOTE
                 ' folder, using the list entry as the file name.
                 Xhold.Load(Application.StartupPath & "\HOLD\" & Hfil)
 
-                Dim K As Xml.XmlNodeList
-                Dim J As Xml.XmlNode
+                Dim K As System.Xml.XmlNodeList
+                Dim J As System.Xml.XmlNode
                 ' The grid is cleared first so that loaded rows replace the current items instead
                 ' of being added to them.
                 ClearFlex()
