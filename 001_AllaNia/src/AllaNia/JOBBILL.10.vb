@@ -1,0 +1,22 @@
+Imports System.IO
+
+Namespace allaNia
+Partial Public Class JOBBILL
+    Inherits System.Windows.Forms.Form
+
+    Private Sub Btnsave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        ' Holds the bill: the grid lines go into an XML file in the hold folder, which
+        ' ListHold_KeyDown reads back, and the screen is cleared for the next bill.
+        If Val(LblNet.Text) = 0 Then KtFlex1.Focus() : Exit Sub
+        SetGrid()
+        SpDt.TableName = "Table"
+        Directory.CreateDirectory(Application.StartupPath & "\hold")
+        ' A bill recalled from the hold list is written back under its own file name.
+        If Len(Trim(Hfil)) = 0 Then Hfil = Trim(txtBranch.Text) & Format(Now, "ddMMyyHHmmss") & ".xml"
+        SpDt.WriteXml(Application.StartupPath & "\hold\" & Hfil)
+        ClearAll()
+        ClearFlex()
+        ClearItems()
+    End Sub
+End Class
+End Namespace
