@@ -43,7 +43,7 @@ Partial Public Class DBService
     ''' <summary>The branch of that code; an empty table when there is none.</summary>
     Public Function fvGetBrmas(ByVal sConnStr As String, ByVal sCode As String) As DataSet
         Return GetDataSet(sConnStr, "select br_id, br_cod, br_nm, br_ad1, br_ad2, br_pl, br_cashier, br_accod, br_stockcheck, br_gstn, " &
-            "br_skipfields, br_deftyp, br_bunit, br_prefix, br_jobno from brmas where br_cod = @code", "code", Trim(sCode))
+            "br_skipfields, br_deftyp, br_bunit, br_prefix, br_jobno, " & BranchFormColumns & " from brmas where br_cod = @code", "code", Trim(sCode))
     End Function
 End Class
 End Namespace
