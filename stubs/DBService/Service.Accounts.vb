@@ -6,7 +6,7 @@ Namespace allaNia.DBService
 Partial Public Class DBService
 
     Private Const AcmasColumns As String = "ac_id, ac_cod, ac_nm, ac_pl, ac_gc, ac_grid, ac_typ, ac_untyp, ac_maingc, ac_seq, ac_vat, " &
-        "ac_gstper, ac_cgstac, ac_sgstac, ac_igstac, ad_ad1, ad_ad2, ad_ad3, ad_bank, ad_branch, ad_stno, ad_cstno, ad_rc, ad_crllimit as ad_crlimit, " &
+        "ac_gstper, ac_cgstac, ac_sgstac, ac_igstac, ad_ad1, ad_ad2, ad_ad3, ad_bank, ad_branch, ad_stno, ad_cstno, ad_rc, ad_crllimit, " &
         "ad_crp, ad_ph, ad_mail, ad_dis, ad_ftyp, ad_deatyp, ad_state"
 
     ''' <summary>The account of that code with its address; an empty table when there is none.</summary>
@@ -40,7 +40,7 @@ Partial Public Class DBService
                             "ac_igstac = @igstac where ac_cod = @cod", Pars)
                     End If
                     Run(Cn, "delete from acaddress where ad_acid = @id", "id", Acid)
-                    Run(Cn, "insert into acaddress (ad_acid, ad_ad1, ad_ad2, ad_ad3, ad_bank, ad_branch, ad_stno, ad_cstno, ad_rc, ad_crllimit as ad_crlimit, " &
+                    Run(Cn, "insert into acaddress (ad_acid, ad_ad1, ad_ad2, ad_ad3, ad_bank, ad_branch, ad_stno, ad_cstno, ad_rc, ad_crllimit, " &
                         "ad_crp, ad_ph, ad_mail, ad_dis, ad_ftyp, ad_deatyp, ad_state) values (@id, @ad1, @ad2, @ad3, @bank, @branch, @stno, " &
                         "@cstno, @rc, @crllimit, @crp, @ph, @mail, @dis, @ftyp, @deatyp, @state)",
                         "id", Acid, "ad1", X.Text("Adad1"), "ad2", X.Text("Adad2"), "ad3", X.Text("Adad3"), "bank", X.Text("AdBank"),
