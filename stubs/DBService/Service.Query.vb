@@ -47,20 +47,22 @@ Partial Public Class DBService
         End Using
     End Sub
 
-    ''' <summary>Customer (rpt_cuslist) and supplier (rpt_suplist) lists for Cuslist and Suplist.</summary>
+    ''' <summary>Customer (rpt_cuslist), supplier (rpt_suplist) and account (rpt_aclist) lists for Cuslist, Suplist and Aclist.</summary>
     Public Function fvGetMasterlist(ByVal Scon As String, ByVal Proc As String, ByVal wusr As String, ByVal wpwd As String) As DataSet
         Dim Untyp As String
         Select Case LCase(Trim(Proc))
             Case "rpt_cuslist" : Untyp = "SD"
             Case "rpt_suplist" : Untyp = "SC"
+            Case "rpt_aclist" : Untyp = ""
             Case Else : Throw New NotSupportedException("Procedure " & Proc & " is not served by this stand-in")
         End Select
         Return GetDataSet(Scon, "select ac_cod as ""Code"", ac_nm as ""Name"", ac_pl as ""Place"", gr_nm as ""GroupName"", " &
             "ad_ad1 as ""Address1"", ad_ad2 as ""Address2"", ad_ad3 as ""Address3"", ad_ph as ""Phone"", ad_mail as ""Mail"", " &
             "ad_bank as ""Bank"", ad_branch as ""Branch"", ad_stno as ""RegNo"", ad_state as ""StateCode"", " &
             "coalesce(ad_crllimit, 0) as ""CreditLimit"", coalesce(ad_crp, 0) as ""CreditPeriod"", coalesce(ad_dis, 0) as ""Discount"", " &
-            "ad_deatyp as ""DealerType"" from acmas left join acaddress on ad_acid = ac_id left join groupmas on gr_cod = ac_gc " &
-            "where ac_untyp = @untyp order by ac_nm", "untyp", Untyp)
+            "ad_deatyp as ""DealerType"", ad_ftyp as ""InterState"", ad_rc as ""RepCode"" from acmas left join acaddress on ad_acid = ac_id " &
+            "left join groupmas on gr_cod = ac_gc " &
+            "where (@untyp = '' or ac_untyp = @untyp) order by ac_nm", "untyp", Untyp)
     End Function
 End Class
 End Namespace
