@@ -1,8 +1,9 @@
 ' Stand-in for the DBService web service: the web methods of the masters (issue 14): group parents
 ' and deletes for AccMas and GroupMaster, branches and business units (Brmas, BranchSwap, BunitMas),
 ' salesmen (SalesManMaster and every salesman lookup), customers and suppliers (Cusmas, Supmas),
-' profit centres, narrations, currencies, locations and delivery men. A delete method answers 1
-' when the record is in use and so was not deleted (the forms then say "Transaction Exist"), else 0.
+' profit centres, narrations, currencies, locations and delivery men. The deletes of accounts, groups,
+' salesmen, profit centres and delivery men answer 1 when the record is in use and so was not deleted
+' (the forms then say "Transaction Exist"), else 0.
 Imports System.Xml
 Imports Npgsql
 
@@ -297,9 +298,90 @@ Partial Public Class DBService
         End Try
     End Function
 
-    ''' <summary>Deletes a narration; 1 when it was deleted, 0 when there was none.</summary>
+    ''' <summary>Deletes a narration; 1 when it was deleted, 0 when there was none (no other table names narrations by code).</summary>
     Public Function fiDel_NARM(ByVal sCons As String, ByVal sCode As String) As Short
         Return CShort(Execute(sCons, "delete from narm where nm_cod = @code", "code", Trim(sCode)))
+    End Function
+
+    ' ---- currencies ----
+
+    ''' <summary>The currency of that code (ClassAcmasFn.GetCurrency reads c_nm, c_rate, c_decpos); an empty table when there is none.</summary>
+    Public Function fvGetCurrencyMas(ByVal C As String, ByVal sCode As Integer) As DataSet
+        Return GetDataSet(C, "select c_cod, c_nm, c_rate, c_decpos, c_base from currencymas where c_cod = @code", "code", sCode)
+    End Function
+
+    ''' <summary>Adds or (when the code exists) updates a currency from the one-row table CurrencyMas writes (C_COD, C_NM, C_RATE, C_DECPOS).</summary>
+    Public Function fbADDCURRENCY(ByVal Ts As String, ByVal sC As String) As Boolean
+        Try
+            Dim Doc As New XmlDocument
+            Doc.LoadXml(Ts)
+            Dim X As New XmlData(Doc.DocumentElement.SelectSingleNode("*").OuterXml)
+            If X.Int("C_COD") = 0 Then Return False
+            Dim Pars() As Object = {"cod", X.Int("C_COD"), "nm", X.Text("C_NM"), "rate", X.Num("C_RATE"), "decpos", X.Int("C_DECPOS")}
+            Using Cn As NpgsqlConnection = Connect(sC)
+                If Run(Cn, "update currencymas set c_nm = @nm, c_rate = @rate, c_decpos = @decpos where c_cod = @cod", Pars) = 0 Then
+                    Run(Cn, "insert into currencymas (c_cod, c_nm, c_rate, c_decpos, c_base) values (@cod, @nm, @rate, @decpos, 0)", Pars)
+                End If
+            End Using
+            Return True
+        Catch ex As Exception
+            Console.Error.WriteLine("fbADDCURRENCY: " & ex.Message)
+            Return False
+        End Try
+    End Function
+
+    ' ---- locations ----
+
+    ''' <summary>The location of that code (ClassLocationFn reads loc_id, loc_cod, loc_nm; the search reads l_no, l_des).</summary>
+    Public Function fvGetLocation(ByVal sCons As String, ByVal sCode As String, ByVal wusr As String, ByVal wpwd As String) As DataSet
+        Return GetDataSet(sCons, "select l_id as loc_id, l_no as loc_cod, l_des as loc_nm from location where l_no = @code", "code", Trim(sCode))
+    End Function
+
+    ''' <summary>Adds or (when the code exists) updates a location from a serialised ClassLocation; answers its code, "" when nothing was saved.</summary>
+    Public Function fbAddLOCATION(ByVal Ts As String, ByVal sCons As String, ByVal wusr As String, ByVal wpwd As String) As String
+        Dim X As New XmlData(Ts)
+        If X.Text("Loccod") = "" Then Return ""
+        Dim Pars() As Object = {"cod", X.Text("Loccod"), "nm", X.Text("Locnm")}
+        Using Cn As NpgsqlConnection = Connect(sCons)
+            If Run(Cn, "update location set l_des = @nm where l_no = @cod", Pars) = 0 Then
+                Run(Cn, "insert into location (l_no, l_des) values (@cod, @nm)", Pars)
+            End If
+        End Using
+        Return X.Text("Loccod")
+    End Function
+
+    ' ---- delivery men ----
+
+    ''' <summary>The delivery man of that code; an empty table when there is none.</summary>
+    Public Function fvGetDelmas(ByVal sCons As String, ByVal sCode As String, ByVal wusr As String, ByVal wpwd As String) As DataSet
+        Return GetDataSet(sCons, "select dm_id, dm_cod, dm_nm, dm_mob from delmas where dm_cod = @code", "code", Trim(sCode))
+    End Function
+
+    ''' <summary>Adds or (when the code exists) updates a delivery man from a serialised ClassDelmas.</summary>
+    Public Function fbAddDELMAS(ByVal Ts As String, ByVal sCons As String, ByVal wusr As String, ByVal wpwd As String) As Boolean
+        Try
+            Dim X As New XmlData(Ts)
+            If X.Text("DMCOD") = "" Then Return False
+            Dim Pars() As Object = {"cod", X.Text("DMCOD"), "nm", X.Text("DMNM"), "mob", X.Text("DMMOB")}
+            Using Cn As NpgsqlConnection = Connect(sCons)
+                If Run(Cn, "update delmas set dm_nm = @nm, dm_mob = @mob where dm_cod = @cod", Pars) = 0 Then
+                    Run(Cn, "insert into delmas (dm_cod, dm_nm, dm_mob) values (@cod, @nm, @mob)", Pars)
+                End If
+            End Using
+            Return True
+        Catch ex As Exception
+            Console.Error.WriteLine("fbAddDELMAS: " & ex.Message)
+            Return False
+        End Try
+    End Function
+
+    ''' <summary>Deletes a delivery man that no sales bill names (sh_dmcod); 1 when one does.</summary>
+    Public Function fiDeleteDelMas(ByVal sCons As String, ByVal sCode As String, ByVal wusr As String, ByVal wpwd As String) As Short
+        Using Cn As NpgsqlConnection = Connect(sCons)
+            If Used(Cn, "salhead", "sh_dmcod", Trim(sCode)) Then Return 1
+            Run(Cn, "delete from delmas where dm_cod = @cod", "cod", Trim(sCode))
+            Return 0
+        End Using
     End Function
 End Class
 End Namespace
