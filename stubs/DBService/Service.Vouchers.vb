@@ -17,6 +17,11 @@ Partial Public Class DBService
         "from ledger left join acmas on ac_id = le_acid left join brmas on br_id = le_brid left join profit on pr_id = le_prid " &
         "left join nar on na_vtyp = le_vtyp and na_vn = le_vn "
 
+    ' Vouchers whose bill panel (its line 1) settles the bills of the header account (le_sn 0).
+    Private Function HeadBills(ByVal Vtyp As String) As Boolean
+        Return Vtyp = "OC" OrElse Vtyp = "OD" OrElse Vtyp = "06"
+    End Function
+
     ' Postings of the discounts given in bill-wise adjustments, by voucher type.
     Private Function DiscountVtyp(ByVal Vtyp As String) As String
         Select Case Vtyp
@@ -205,12 +210,12 @@ Partial Public Class DBService
 
                     ' The workstation's adjustments of each line become the voucher's col rows.
                     Run(Cn, "insert into col (co_vtyp, co_vn, co_sn, co_dt, co_tc, co_bno, co_bdt, co_amt, co_ldis, co_cod, co_acid, co_brid, co_bc, " &
-                        "co_avtyp, co_avn, co_asn) select @vtyp, @vn, hc_sn, le_dt, hc_tc, hc_bno, hc_bdt, coalesce(hc_amt, 0) + coalesce(hc_dis, 0), " &
+                        "co_avtyp, co_avn, co_asn) select @vtyp, @vn, le_sn, le_dt, hc_tc, hc_bno, hc_bdt, coalesce(hc_amt, 0) + coalesce(hc_dis, 0), " &
                         "coalesce(hc_dis, 0), le_cod, le_acid, coalesce(nullif(hc_brid, 0), le_brid), coalesce(nullif(hc_bc, ''), le_bc), hc_avtyp, hc_avn, hc_asn " &
-                        "from hashcol join ledger on le_vtyp = @vtyp and le_vn = @vn and le_sn = hc_sn " &
-                        "where hc_vtyp = @vtyp and hc_vn = @fvn and hc_comp = @comp and hc_sn > 0 and coalesce(hc_bno, '') <> 'OAC' " &
+                        "from hashcol join ledger on le_vtyp = @vtyp and le_vn = @vn and le_sn = case when @hb = 1 then 0 else hc_sn end " &
+                        "where hc_vtyp = @vtyp and hc_vn = @fvn and hc_comp = @comp and coalesce(hc_bno, '') <> 'OAC' " &
                         "and (coalesce(hc_amt, 0) <> 0 or coalesce(hc_dis, 0) <> 0)",
-                        "vtyp", Vtyp, "vn", Vn, "fvn", FormVn, "comp", Comp)
+                        "vtyp", Vtyp, "vn", Vn, "fvn", FormVn, "comp", Comp, "hb", If(HeadBills(Vtyp), 1, 0))
                     ' Discounts allowed in the adjustments: the line's account on its own side, the
                     ' discount account (sysc) on the other.
                     Dim DisCod As String = If(Scalar(Cn, "select sy_discode from sysc limit 1"), "").ToString()
@@ -234,7 +239,7 @@ Partial Public Class DBService
                         "select le_vtyp, le_vn, le_sn, le_dt, case when ac_untyp = 'SD' then '1' else '2' end, 'OAC', le_dt, " &
                         "le_amt - coalesce((select sum(co_amt - coalesce(co_ldis, 0)) from col where co_vtyp = le_vtyp and co_vn = le_vn and co_sn = le_sn), 0), " &
                         "0, le_cod, le_acid, le_brid, le_bc from ledger join acmas on ac_id = le_acid " &
-                        "where le_vtyp = @vtyp and le_vn = @vn and le_sn > 0 and ((ac_untyp = 'SD' and le_tc = '2') or (ac_untyp = 'SC' and le_tc = '1')) " &
+                        "where le_vtyp = @vtyp and le_vn = @vn and ((ac_untyp = 'SD' and le_tc = '2') or (ac_untyp = 'SC' and le_tc = '1')) " &
                         "and le_amt - coalesce((select sum(co_amt - coalesce(co_ldis, 0)) from col where co_vtyp = le_vtyp and co_vn = le_vn and co_sn = le_sn), 0) > 0.001",
                         "vtyp", Vtyp, "vn", Vn)
                     Run(Cn, "delete from hashcol where hc_vtyp = @vtyp and hc_vn = @fvn and hc_comp = @comp", "vtyp", Vtyp, "fvn", FormVn, "comp", Comp)
@@ -316,7 +321,7 @@ Partial Public Class DBService
         Using Cn As NpgsqlConnection = Connect(sCons)
             Run(Cn, "delete from hashcol where hc_vtyp = @vtyp and hc_vn = @vn and hc_comp = @comp", "vtyp", Vtyp, "vn", Vn, "comp", Comp)
             Run(Cn, "insert into hashcol (hc_vtyp, hc_vn, hc_comp, hc_sn, hc_bno, hc_bdt, hc_amt, hc_dis, hc_dc, hc_dr, hc_cod, hc_tc, hc_bc, " &
-                "hc_acid, hc_brid, hc_avtyp, hc_avn, hc_asn) select co_vtyp, co_vn, @comp, co_sn, co_bno, co_bdt, co_amt - coalesce(co_ldis, 0), " &
+                "hc_acid, hc_brid, hc_avtyp, hc_avn, hc_asn) select co_vtyp, co_vn, @comp, case when co_sn = 0 then 1 else co_sn end, co_bno, co_bdt, co_amt - coalesce(co_ldis, 0), " &
                 "coalesce(co_ldis, 0), 0, 0, co_cod, co_tc, co_bc, co_acid, co_brid, co_avtyp, co_avn, co_asn from col " &
                 "where co_vtyp = @vtyp and co_vn = @vn and co_bno <> 'OAC'", "vtyp", Vtyp, "vn", Vn, "comp", Comp)
             If Not WithHead Then
