@@ -593,5 +593,143 @@ Partial Public Class DBService
         End Using
     End Function
 #End Region
+
+#Region "Cash receipts, cheque receipts and cheque returns"
+    ' A receipt read back for CashRctMST, ChRCTMST and ChequeRtn (ClassAcRctFn.FillHead): its party
+    ' line (le_sn 1), with the cash or bank account on the other side as cr_obc and a return's bank
+    ' charge (its line 2) as cr_lbc. A branch code that names no branch does not filter.
+    Private Const AcRctSelect As String = "select c.le_rn as cr_rctno, c.le_dt as cr_dt, c.le_rc as cr_rc, c.le_cod as cr_cucod, " &
+        "a.ac_nm as cr_party, c.le_usr as cr_user, c.le_chn as cr_chequeno, c.le_chdt as cr_chequedt, c.le_amt as cr_chequeamt, " &
+        "c.le_bc as cr_brcod, c.le_brid as cr_brid, c.le_opc as cr_obc, b.ac_nm as cr_obcname, coalesce((select sum(x.le_amt) from ledger x " &
+        "where x.le_vtyp = c.le_vtyp and x.le_vn = c.le_vn and x.le_sn = 2), 0) as cr_lbc, c.le_cdt as cr_cdt, c.le_flg as cr_flg " &
+        "from ledger c left join acmas a on a.ac_id = c.le_acid left join acmas b on b.ac_cod = c.le_opc " &
+        "where c.le_vtyp = @vtyp and c.le_vn = @vn and c.le_sn = 1 and (not exists (select 1 from brmas where br_cod = @bc) or c.le_bc = @bc)"
+
+    Public Function fvGetCASHRCT(ByVal sc As String, ByVal DVn As Double, ByVal Brcod As String) As DataSet
+        Return GetDataSet(sc, AcRctSelect, "vtyp", "Ca", "vn", DVn, "bc", Trim(Brcod))
+    End Function
+
+    Public Function fvGetCHRCT(ByVal sc As String, ByVal DVn As Double, ByVal Brcod As String) As DataSet
+        Return GetDataSet(sc, AcRctSelect, "vtyp", "CC", "vn", DVn, "bc", Trim(Brcod))
+    End Function
+
+    Public Function fvGetCHRTN(ByVal sc As String, ByVal DVn As Double, ByVal Brcod As String) As DataSet
+        Return GetDataSet(sc, AcRctSelect, "vtyp", "RT", "vn", DVn, "bc", Trim(Brcod))
+    End Function
+
+    Public Function Add_CASHRCT(ByVal VN As Double, ByVal Rctno As String, ByVal Brcod As String, ByVal Usr As String, ByVal HXS As String, ByVal EDITFLG As Integer, ByVal DXS As String, ByVal Wsname As String, ByVal Wpwd As String, ByVal sCons As String) As String
+        Return SaveAcRct(sCons, "Ca", VN, Rctno, Brcod, Usr, HXS, EDITFLG, DXS)
+    End Function
+
+    Public Function Add_CHRCT(ByVal VN As Double, ByVal Brcod As String, ByVal Usr As String, ByVal HXS As String, ByVal EDITFLG As Integer, ByVal DXS As String, ByVal Wsname As String, ByVal Wpwd As String, ByVal sCons As String) As String
+        Return SaveAcRct(sCons, "CC", VN, "", Brcod, Usr, HXS, EDITFLG, DXS)
+    End Function
+
+    Public Function ADD_CHRTN(ByVal VN As Double, ByVal Brcod As String, ByVal Usr As String, ByVal Editflag As Integer, ByVal HXS As String, ByVal Wsname As String, ByVal Wpwd As String, ByVal sCons As String) As String
+        Return SaveAcRct(sCons, "RT", VN, "", Brcod, Usr, HXS, Editflag, "")
+    End Function
+
+    ''' <summary>
+    ''' Saves a cash receipt ('Ca'), cheque receipt ('CC') or cheque return ('RT') from its head row
+    ''' (HXS: H_DT, H_OBC, H_BRCOD, H_CUCOD, H_RC, H_CHENO, H_CHDT, H_AMT, H_CDT, H_FLG, and for a
+    ''' return H_BC, H_CHVN, H_CHTYP, H_RVSNO) and the bills it settles (DXS: C_BNO, C_BDT, C_AMT,
+    ''' C_DIS). A receipt credits the party (line 1) and debits the cash account of the branch or
+    ''' the bank H_OBC (line 0); a return takes the cheque receipt line back, debiting the party
+    ''' with the cheque (line 1) and the bank charge (line 2). Answers the receipt number, or
+    ''' "Error: " and the reason.
+    ''' </summary>
+    Private Function SaveAcRct(ByVal sCons As String, ByVal Vtyp As String, ByVal VN As Double, ByVal Rctno As String, ByVal Brcod As String,
+            ByVal Usr As String, ByVal HXS As String, ByVal EditFlg As Integer, ByVal DXS As String) As String
+        Try
+            Dim H As Dictionary(Of String, String) = DetRows(HXS)(0)
+            Dim Bills As List(Of Dictionary(Of String, String)) = DetRows(DXS)
+            Using Cn As NpgsqlConnection = Connect(sCons)
+                Using Tr As NpgsqlTransaction = Cn.BeginTransaction()
+                    If EditFlg = 0 OrElse VN = 0 Then
+                        VN = CDbl(Scalar(Cn, "select coalesce(max(le_vn), 0) + 1 from ledger where le_vtyp = @vtyp", "vtyp", Vtyp))
+                    End If
+                    Dim Dt As Object = ToDate(Field(H, "H_DT"))
+                    Dim Bc As String = Nothing
+                    For Each B As String In New String() {Brcod, Field(H, "H_BRCOD")}
+                        If Bc Is Nothing AndAlso Scalar(Cn, "select br_cod from brmas where br_cod = @cod", "cod", Trim(B)) IsNot Nothing Then Bc = UCase(Trim(B))
+                    Next
+                    If Bc Is Nothing Then Bc = If(Scalar(Cn, "select sy_branch from sysc limit 1"), "").ToString()
+                    Dim Brid As Object = IdOf(Cn, "select br_id from brmas where br_cod = @cod", Bc, 0)
+                    Dim Cod As String = UCase(Field(H, "H_CUCOD"))
+                    Dim Acid As Object = IdOf(Cn, "select ac_id from acmas where ac_cod = @cod", Cod, 0)
+                    Dim Bank As String = UCase(Field(H, "H_OBC"))
+                    If Bank = "" Then
+                        Bank = If(Scalar(Cn, "select coalesce(nullif(br_accod, ''), (select sy_cs from sysc limit 1)) from brmas where br_cod = @bc", "bc", Bc), "").ToString()
+                    End If
+                    Dim BankAcid As Object = IdOf(Cn, "select ac_id from acmas where ac_cod = @cod", Bank, 0)
+                    Dim Amt As Double = Val(Field(H, "H_AMT"))
+                    Dim Chn As String = Field(H, "H_CHENO")
+                    Dim Chdt As Object = ToDate(Field(H, "H_CHDT"))
+                    Dim Cdt As Object = ToDate(Field(H, "H_CDT"))
+                    If Cdt Is Nothing Then Cdt = Dt
+                    If Vtyp = "Ca" Then
+                        If Trim(Rctno) = "" Then Rctno = CStr(VN)
+                    Else
+                        Rctno = Chn
+                    End If
+
+                    ' The cheque line an earlier save of this return took back is given back first.
+                    Run(Cn, "update ledger l set le_flg = '' from ledger r where r.le_vtyp = @vtyp and r.le_vn = @vn and r.le_rvtyp is not null " &
+                        "and l.le_vtyp = r.le_rvtyp and l.le_vn = r.le_rvn and l.le_sn = r.le_rsn", "vtyp", Vtyp, "vn", VN)
+                    Run(Cn, "delete from ledger where le_vn = @vn and (le_vtyp = @vtyp or le_vtyp = @dvtyp)", "vn", VN, "vtyp", Vtyp, "dvtyp", If(Vtyp = "Ca", "Cd", Vtyp))
+                    Run(Cn, "delete from col where co_vtyp = @vtyp and co_vn = @vn", "vtyp", Vtyp, "vn", VN)
+
+                    If Vtyp = "RT" Then
+                        Dim Charge As Double = Val(Field(H, "H_BC"))
+                        AddLedger(Cn, Vtyp, VN, 0, Dt, Bank, BankAcid, "2", Amt + Charge, Rctno, "", Cdt, Chdt, Chn, Nothing, "", "", Nothing, Bc, Brid, Field(H, "H_RC"), Cod, Acid)
+                        AddLedger(Cn, Vtyp, VN, 1, Dt, Cod, Acid, "1", Amt, Rctno, "", Cdt, Chdt, Chn, Nothing, "", "", Nothing, Bc, Brid, Field(H, "H_RC"), Bank, BankAcid)
+                        If Charge <> 0 Then
+                            AddLedger(Cn, Vtyp, VN, 2, Dt, Cod, Acid, "1", Charge, Rctno, "BANK CHARGE", Cdt, Chdt, Chn, Nothing, "", "", Nothing, Bc, Brid, Field(H, "H_RC"), Bank, BankAcid)
+                        End If
+                        If Field(H, "H_CHTYP") <> "" Then
+                            Run(Cn, "update ledger set le_rvtyp = @rvtyp, le_rvn = @rvn, le_rsn = @rsn where le_vtyp = @vtyp and le_vn = @vn and le_sn = 1",
+                                "rvtyp", Field(H, "H_CHTYP"), "rvn", Val(Field(H, "H_CHVN")), "rsn", CInt(Val(Field(H, "H_RVSNO"))), "vtyp", Vtyp, "vn", VN)
+                            Run(Cn, "update ledger set le_flg = '*' where le_vtyp = @rvtyp and le_vn = @rvn and le_sn = @rsn",
+                                "rvtyp", Field(H, "H_CHTYP"), "rvn", Val(Field(H, "H_CHVN")), "rsn", CInt(Val(Field(H, "H_RVSNO"))))
+                        End If
+                    Else
+                        AddLedger(Cn, Vtyp, VN, 0, Dt, Bank, BankAcid, "1", Amt, Rctno, "", Cdt, Chdt, Chn, Nothing, Field(H, "H_FLG"), "", Nothing, Bc, Brid, Field(H, "H_RC"), Cod, Acid)
+                        AddLedger(Cn, Vtyp, VN, 1, Dt, Cod, Acid, "2", Amt, Rctno, "", Cdt, Chdt, Chn, Nothing, Field(H, "H_FLG"), "", Nothing, Bc, Brid, Field(H, "H_RC"), Bank, BankAcid)
+                        Dim Adjusted As Double = 0
+                        Dim Dis As Double = 0
+                        For Each C As Dictionary(Of String, String) In Bills
+                            If Val(Field(C, "C_AMT")) = 0 AndAlso Val(Field(C, "C_DIS")) = 0 Then Continue For
+                            Adjusted += Val(Field(C, "C_AMT"))
+                            Dis += Val(Field(C, "C_DIS"))
+                            Run(Cn, "insert into col (co_vtyp, co_vn, co_sn, co_dt, co_tc, co_bno, co_bdt, co_amt, co_ldis, co_cod, co_acid, co_brid, co_bc) " &
+                                "values (@vtyp, @vn, 1, @dt, '1', @bno, @bdt, @amt, @dis, @cod, @acid, @brid, @bc)",
+                                "vtyp", Vtyp, "vn", VN, "dt", Dt, "bno", Field(C, "C_BNO"), "bdt", ToDate(Field(C, "C_BDT")),
+                                "amt", Val(Field(C, "C_AMT")) + Val(Field(C, "C_DIS")), "dis", Val(Field(C, "C_DIS")), "cod", Cod, "acid", Acid, "brid", Brid, "bc", Bc)
+                        Next
+                        ' The discount of a cash receipt: the party credited, the discount account (sysc) debited.
+                        Dim DisCod As String = If(Scalar(Cn, "select sy_discode from sysc limit 1"), "").ToString()
+                        If Vtyp = "Ca" AndAlso Dis <> 0 AndAlso Trim(DisCod) <> "" Then
+                            Dim DisAcid As Object = IdOf(Cn, "select ac_id from acmas where ac_cod = @cod", DisCod, 0)
+                            AddLedger(Cn, "Cd", VN, 1, Dt, Cod, Acid, "2", Dis, Rctno, "", Dt, Nothing, "", Nothing, "", "", Nothing, Bc, Brid, "", UCase(DisCod), DisAcid)
+                            AddLedger(Cn, "Cd", VN, 1, Dt, UCase(DisCod), DisAcid, "1", Dis, Rctno, "", Dt, Nothing, "", Nothing, "", "", Nothing, Bc, Brid, "", Cod, Acid)
+                        End If
+                        ' What the receipt leaves unadjusted stays on account.
+                        If Amt - Adjusted > 0.001 Then
+                            Run(Cn, "insert into col (co_vtyp, co_vn, co_sn, co_dt, co_tc, co_bno, co_bdt, co_amt, co_ldis, co_cod, co_acid, co_brid, co_bc) " &
+                                "values (@vtyp, @vn, 1, @dt, '1', 'OAC', @dt, @amt, 0, @cod, @acid, @brid, @bc)",
+                                "vtyp", Vtyp, "vn", VN, "dt", Dt, "amt", Amt - Adjusted, "cod", Cod, "acid", Acid, "brid", Brid, "bc", Bc)
+                        End If
+                    End If
+                    Run(Cn, "update ledger set le_usr = @usr where le_vtyp = @vtyp and le_vn = @vn", "usr", Usr, "vtyp", Vtyp, "vn", VN)
+                    Tr.Commit()
+                End Using
+            End Using
+            Return Rctno
+        Catch ex As Exception
+            Console.Error.WriteLine("SaveAcRct " & Vtyp & ": " & ex.Message)
+            Return "Error: " & ex.Message
+        End Try
+    End Function
+#End Region
 End Class
 End Namespace
