@@ -84,6 +84,10 @@ Partial Public Class DBService
     Public Function fvGetLastODRVou(ByVal X As String) As Double
         Return NextVou(X, "OD")
     End Function
+
+    Public Function fvGetLastCLVou(ByVal sCons As String) As Double
+        Return NextVou(sCons, "Cl")
+    End Function
 #End Region
 
 #Region "Saving vouchers"
@@ -133,6 +137,11 @@ Partial Public Class DBService
 
     Public Function fbAddODRVou(ByVal Ts As String, ByVal Det As String, ByVal sCons As String, ByVal Comp As String) As Boolean
         Return SaveVoucher(sCons, "OD", Ts, Det, Comp, "1")
+    End Function
+
+    ''' <summary>The closing-stock voucher ('Cl') of ClosingVoucher; it has no bill-wise adjustment.</summary>
+    Public Function fbAddCLVou(ByVal Ts As String, ByVal Det As String, ByVal sCons As String) As Boolean
+        Return SaveVoucher(sCons, "Cl", Ts, Det, "", "")
     End Function
 
     ''' <summary>
@@ -342,6 +351,10 @@ Partial Public Class DBService
 
     Public Function fvGetSRV(ByVal sCons As String, ByVal DVn As Double, ByVal Comp As String) As DataSet
         Return LoadVoucher(sCons, "07", DVn, Comp, False, Nothing)
+    End Function
+
+    Public Function fvGetCLVou(ByVal sCons As String, ByVal DVn As Double) As DataSet
+        Return LoadVoucher(sCons, "Cl", DVn, "", False, Nothing)
     End Function
 
     Public Function fvGetOpVou(ByVal sCons As String, ByVal DVn As Double, ByVal Comp As String) As DataSet
