@@ -115,6 +115,10 @@ Partial Public Class DBService
         Return SaveVoucher(sCons, "Se", Ts, Det, Comp, "")
     End Function
 
+    Public Function fbAddRevou(ByVal Ts As String, ByVal Det As String, ByVal s As String, ByVal Comp As String) As Boolean
+        Return SaveVoucher(s, "Re", Ts, Det, Comp, "")
+    End Function
+
     Public Function fbAddPUVou(ByVal Ts As String, ByVal Det As String, ByVal sCons As String, ByVal Comp As String) As Boolean
         Return SaveVoucher(sCons, "04", Ts, Det, Comp, "2")
     End Function
@@ -355,6 +359,10 @@ Partial Public Class DBService
 
     Public Function fvGetCLVou(ByVal sCons As String, ByVal DVn As Double) As DataSet
         Return LoadVoucher(sCons, "Cl", DVn, "", False, Nothing)
+    End Function
+
+    Public Function fvGetReVou(ByVal sCons As String, ByVal DVn As Double, ByVal Comp As String) As DataSet
+        Return LoadVoucher(sCons, "Re", DVn, Comp, False, Nothing)
     End Function
 
     Public Function fvGetOpVou(ByVal sCons As String, ByVal DVn As Double, ByVal Comp As String) As DataSet

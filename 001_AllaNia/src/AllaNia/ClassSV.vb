@@ -215,6 +215,45 @@ Public Class ClassSVFn
         End Try
     End Sub
 
+    Public Sub AddRevou(ByVal tblDataObj As ClassSV, ByVal Det As String, ByVal Srv As DBService.DBService)
+        Try
+            Dim Serializer As New XmlSerializer(GetType(ClassSV))
+            Dim stbuilder As New System.IO.StringWriter()
+            Serializer.Serialize(stbuilder, tblDataObj)
+            stbuilder.Close()
+            Dim blnCheck As Boolean
+            Srv.Url = m_URL
+            blnCheck = Srv.fbAddRevou(stbuilder.ToString, Det, m_Constring, ComputerName)
+            If blnCheck = False Then
+                MessageBox.Show("Not Saved")
+            End If
+        Catch
+            MsgBox(Err.Description)
+        End Try
+    End Sub
+
+    Public Sub GetRevou(ByRef Vn As Double, ByVal Rctdata As ClassSV, ByRef Dt As DataTable, ByVal Srv As DBService.DBService)
+        Dim Dtset As New DataSet
+        Try
+            Srv.Url = m_URL
+            Dtset = Srv.fvGetReVou(m_Constring, Vn, ComputerName)
+            If Dtset.Tables(0).Rows.Count > 0 Then
+                Rctdata.Brcod = RnullS(Dtset.Tables(0).Rows(0)!le_bc)
+                Rctdata.Nar = RnullS(Dtset.Tables(0).Rows(0)!na_nar)
+                Rctdata.Ledt = Dtset.Tables(0).Rows(0)!le_dt
+                Rctdata.Brnm = RnullS(Dtset.Tables(0).Rows(0)!br_nm)
+                Rctdata.Lern = RnullS(Dtset.Tables(0).Rows(0)!le_rn)
+
+                Rctdata.VouExists = True
+            Else
+                Rctdata.VouExists = False
+            End If
+            Dt = Dtset.Tables(0)
+        Catch ex As Exception
+            MessageBox.Show(ex.Message & Environment.NewLine)
+        End Try
+    End Sub
+
     Function Get_Vou(ByVal Srv As DBService.DBService) As Double
         Dim vouno As Double
         vouno = Srv.fvGetLastSV(m_Constring)
