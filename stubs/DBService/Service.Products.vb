@@ -369,5 +369,89 @@ Partial Public Class DBService
             Return False
         End Try
     End Function
+
+    ''' <summary>Adds or (when the code exists) updates a company from a serialised ClassCompany.</summary>
+    Public Function fbADD_COMMAS(ByVal Tj As String, ByVal sCons As String, ByVal wusr As String, ByVal wpwd As String) As Boolean
+        Try
+            Dim X As New XmlData(Tj)
+            If X.Text("CCM_COD") = "" Then Return False
+            Dim Pars() As Object = {"cod", X.Text("CCM_COD"), "nm", X.Text("CCM_NM"), "sf", X.Text("CCM_SF"), "rck", X.Text("CCM_RCK"),
+                "loc", X.Text("CCM_LOC")}
+            Using Cn As NpgsqlConnection = Connect(sCons)
+                If Run(Cn, "update commas set cm_nm = @nm, cm_sf = @sf, cm_rck = @rck, cm_loc = @loc where cm_cod = @cod", Pars) = 0 Then
+                    Run(Cn, "insert into commas (cm_cod, cm_nm, cm_sf, cm_rck, cm_loc) values (@cod, @nm, @sf, @rck, @loc)", Pars)
+                End If
+            End Using
+            Return True
+        Catch ex As Exception
+            Console.Error.WriteLine("fbADD_COMMAS: " & ex.Message)
+            Return False
+        End Try
+    End Function
+
+    ''' <summary>Deletes the company of that code; 1 (and nothing deleted) when products name it.</summary>
+    Public Function fiDeleteCommas(ByVal sCons As String, ByVal sCode As String, ByVal wusr As String, ByVal wpwd As String) As Short
+        Using Cn As NpgsqlConnection = Connect(sCons)
+            If Scalar(Cn, "select 1 from promas where pm_cc = @code limit 1", "code", Trim(sCode)) IsNot Nothing Then Return 1
+            Run(Cn, "delete from commas where cm_cod = @code", "code", Trim(sCode))
+        End Using
+        Return 0
+    End Function
+
+    ''' <summary>Adds or (when the code exists) updates a group from a serialised ClassGeneric.</summary>
+    Public Function fbAddGenmas(ByVal Ts As String, ByVal sCons As String, ByVal wusr As String, ByVal wpwd As String) As Boolean
+        Try
+            Dim X As New XmlData(Ts)
+            If X.Text("cge_cod") = "" Then Return False
+            Dim Pars() As Object = {"cod", X.Text("cge_cod"), "nm", X.Text("cge_nm"), "ol", X.Num("cge_ol"), "gc", X.Text("cge_gc"),
+                "sch", X.Text("cge_sch")}
+            Using Cn As NpgsqlConnection = Connect(sCons)
+                If Run(Cn, "update genmas set ge_nm = @nm, ge_ol = @ol, ge_gc = @gc, ge_sch = @sch where ge_cod = @cod", Pars) = 0 Then
+                    Run(Cn, "insert into genmas (ge_cod, ge_nm, ge_ol, ge_gc, ge_sch) values (@cod, @nm, @ol, @gc, @sch)", Pars)
+                End If
+            End Using
+            Return True
+        Catch ex As Exception
+            Console.Error.WriteLine("fbAddGenmas: " & ex.Message)
+            Return False
+        End Try
+    End Function
+
+    ''' <summary>Deletes the group of that code; 1 (and nothing deleted) when products name it.</summary>
+    Public Function fiDeleteGenmas(ByVal sCons As String, ByVal sCode As String, ByVal wusr As String, ByVal wpwd As String) As Short
+        Using Cn As NpgsqlConnection = Connect(sCons)
+            If Scalar(Cn, "select 1 from promas where pm_ig = @code limit 1", "code", Trim(sCode)) IsNot Nothing Then Return 1
+            Run(Cn, "delete from genmas where ge_cod = @code", "code", Trim(sCode))
+        End Using
+        Return 0
+    End Function
+
+    ''' <summary>Adds or (when the code exists) updates a sub group from a serialised ClassProcat. "1" when saved.</summary>
+    Public Function fbAddProCatmas(ByVal Ts As String, ByVal sCons As String, ByVal wusr As String, ByVal wpwd As String) As String
+        Try
+            Dim X As New XmlData(Ts)
+            If X.Text("cCAT_cod") = "" Then Return "Code is blank"
+            Dim Pars() As Object = {"cod", X.Text("cCAT_cod"), "nm", X.Text("cCAT_nm"), "rper", X.Num("CCAT_RPER"), "wper", X.Num("CCAT_WPER"),
+                "cper", X.Num("CCAT_CPER"), "nper", X.Num("CCAT_NPER")}
+            Using Cn As NpgsqlConnection = Connect(sCons)
+                If Run(Cn, "update sgroup set sg_nm = @nm, sg_rper = @rper, sg_wper = @wper, sg_cper = @cper, sg_nper = @nper where sg_cod = @cod", Pars) = 0 Then
+                    Run(Cn, "insert into sgroup (sg_cod, sg_nm, sg_rper, sg_wper, sg_cper, sg_nper) values (@cod, @nm, @rper, @wper, @cper, @nper)", Pars)
+                End If
+            End Using
+            Return "1"
+        Catch ex As Exception
+            Console.Error.WriteLine("fbAddProCatmas: " & ex.Message)
+            Return ex.Message
+        End Try
+    End Function
+
+    ''' <summary>Deletes the sub group of that code (ClassProcatFn.DeleteData); 1 (and nothing deleted) when products name it.</summary>
+    Public Function fiDeletePromas(ByVal sCons As String, ByVal sCode As String, ByVal wusr As String, ByVal wpwd As String) As Short
+        Using Cn As NpgsqlConnection = Connect(sCons)
+            If Scalar(Cn, "select 1 from promas where pm_sg = @code limit 1", "code", Trim(sCode)) IsNot Nothing Then Return 1
+            Run(Cn, "delete from sgroup where sg_cod = @code", "code", Trim(sCode))
+        End Using
+        Return 0
+    End Function
 End Class
 End Namespace
