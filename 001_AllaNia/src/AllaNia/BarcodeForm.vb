@@ -102,7 +102,7 @@ Public Class BarcodeForm
             With .Columns
                 ' The lookup is case-insensitive. ReadOnly stops typing only; code still sets
                 ' Status from CmbStatus.
-                .Item("status").ReadOnly = True
+                .Item("Status").ReadOnly = True
             End With
         End With
 

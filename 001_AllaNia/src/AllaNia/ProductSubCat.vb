@@ -103,7 +103,7 @@ Public Class ProductSubCat
         tmpdt.Clear()
         ' A one-column barcode table is rebuilt from Bdt on every lookup, so grid edits never
         ' touch Bdt.
-        tmpdt.Columns.Add(New System.Data.DataColumn("BARCODE", GetType(String)))
+        tmpdt.Columns.Add(New System.Data.DataColumn("Barcode", GetType(String)))
 
         For Each rw As DataRow In Bdt.Rows
             tmpdt.Rows.Add(RnullS(rw.Item("BS_Barcode")))
