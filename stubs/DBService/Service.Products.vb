@@ -453,5 +453,72 @@ Partial Public Class DBService
         End Using
         Return 0
     End Function
+
+    ''' <summary>Each offer as "name|id" (the Offer Master's and Offer Settings' name lists).</summary>
+    Public Function getOffermasData(ByVal S As String, ByVal wusr As String, ByVal wpwd As String) As DataSet
+        Return GetDataSet(S, "select om_name || '|' || om_id as offer from offermas order by om_name")
+    End Function
+
+    ''' <summary>The offer of that id, its dates as yyyy-MM-dd.</summary>
+    Public Function fvGET_OFFER(ByVal sConnStr As String, ByVal sCode As Double, ByVal USR As String, ByVal PWD As String) As DataSet
+        Return GetDataSet(sConnStr, "select om_id, om_name, om_typ, om_ptyp, om_pmcod, om_qty, om_amt, om_dis, " &
+            "to_char(om_dtf, 'YYYY-MM-DD') as om_dtf, to_char(om_dtt, 'YYYY-MM-DD') as om_dtt from offermas where om_id = @id", "id", CInt(sCode))
+    End Function
+
+    ''' <summary>Adds an offer, or updates it when Omid names one, from a serialised ClassFreeScheme.</summary>
+    Public Function fbAddOFFER(ByVal Ts As String, ByVal sCons As String, ByVal USR As String, ByVal PWD As String) As Boolean
+        Try
+            Dim X As New XmlData(Ts)
+            If X.Text("Omname") = "" Then Return False
+            Dim Pars() As Object = {"id", X.Int("Omid"), "nm", X.Text("Omname"), "typ", X.Int("OMTyp"), "ptyp", X.Int("OmPtyp"),
+                "pmcod", X.Text("OmPmcod"), "qty", X.Num("OmQty"), "amt", X.Num("OmAmt"), "dis", X.Num("Omdis"),
+                "dtf", DateTime.Parse(X.Text("OmDtf"), Globalization.CultureInfo.InvariantCulture).Date,
+                "dtt", DateTime.Parse(X.Text("OmDtt"), Globalization.CultureInfo.InvariantCulture).Date}
+            Using Cn As NpgsqlConnection = Connect(sCons)
+                If Run(Cn, "update offermas set om_name = @nm, om_typ = @typ, om_ptyp = @ptyp, om_pmcod = @pmcod, om_qty = @qty, om_amt = @amt, " &
+                        "om_dis = @dis, om_dtf = @dtf, om_dtt = @dtt where om_id = @id", Pars) = 0 Then
+                    Run(Cn, "insert into offermas (om_name, om_typ, om_ptyp, om_pmcod, om_qty, om_amt, om_dis, om_dtf, om_dtt) " &
+                        "values (@nm, @typ, @ptyp, @pmcod, @qty, @amt, @dis, @dtf, @dtt)", Pars)
+                End If
+            End Using
+            Return True
+        Catch ex As Exception
+            Console.Error.WriteLine("fbAddOFFER: " & ex.Message)
+            Return False
+        End Try
+    End Function
+
+    ''' <summary>The codes linked to the offer (CODE, NAME) for that link type.</summary>
+    Public Function fvGetOfferlinked(ByVal sCons As String, ByVal Id As Double, ByVal Typ As Integer, ByVal wusr As String, ByVal wpwd As String) As DataSet
+        Return GetDataSet(sCons, "select ol_code as ""CODE"", ol_name as ""NAME"" from offerlink where ol_omid = @id and ol_typ = @typ order by ol_id",
+            "id", CInt(Id), "typ", Typ)
+    End Function
+
+    ''' <summary>
+    ''' Puts the Offer Settings grid (Ts: DocumentElement/Table with CODE, NAME) in place of the
+    ''' offer's links; the link type is the offer's own (om_ptyp).
+    ''' </summary>
+    Public Function fbAddOFFERLINKED(ByVal ID As Double, ByVal Ts As String, ByVal sCons As String, ByVal USR As String, ByVal PWD As String) As Boolean
+        Try
+            Using Cn As NpgsqlConnection = Connect(sCons)
+                Dim Typ As Object = Scalar(Cn, "select om_ptyp from offermas where om_id = @id", "id", CInt(ID))
+                If Typ Is Nothing Then Return False
+                Using Tr As NpgsqlTransaction = Cn.BeginTransaction()
+                    Run(Cn, "delete from offerlink where ol_omid = @id", "id", CInt(ID))
+                    For Each R As XmlData In TableRows(Ts)
+                        If R.Text("CODE") <> "" Then
+                            Run(Cn, "insert into offerlink (ol_omid, ol_typ, ol_code, ol_name) values (@id, @typ, @code, @nm)",
+                                "id", CInt(ID), "typ", Typ, "code", R.Text("CODE"), "nm", R.Text("NAME"))
+                        End If
+                    Next
+                    Tr.Commit()
+                End Using
+            End Using
+            Return True
+        Catch ex As Exception
+            Console.Error.WriteLine("fbAddOFFERLINKED: " & ex.Message)
+            Return False
+        End Try
+    End Function
 End Class
 End Namespace
