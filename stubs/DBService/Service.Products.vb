@@ -520,5 +520,46 @@ Partial Public Class DBService
             Return False
         End Try
     End Function
+
+    ''' <summary>
+    ''' The Item List: every product with its company, group, sub group, pack, rates, tax and rack;
+    ''' only the company Lis and the sub group Opt when they are given.
+    ''' </summary>
+    Public Function fvGetProductlist(ByVal Scon As String, ByVal Lis As String, ByVal Opt As String, ByVal wusr As String, ByVal wpwd As String) As DataSet
+        Return GetDataSet(Scon, "select pm_cod as ""Code"", pm_nm as ""Name"", pm_barcode as ""Barcode"", cm_nm as ""Company"", " &
+            "ge_nm as ""Group"", sg_nm as ""SubGroup"", pm_un as ""Pack"", pm_uom as ""UOM"", pm_srt as ""Rate"", pm_mrp as ""MRP"", " &
+            "pm_tps as ""Tax"", pm_hsn as ""HSN"", pm_rck as ""Rack"" from promas left join commas on cm_cod = pm_cc " &
+            "left join genmas on ge_cod = pm_ig left join sgroup on sg_cod = pm_sg " &
+            "where (@lis = '' or pm_cc = @lis) and (@opt = '' or pm_sg = @opt) order by pm_nm", "lis", Trim(Lis), "opt", Trim(Opt))
+    End Function
+
+    ''' <summary>The companies, groups and sub groups (Type, Code, Name).</summary>
+    Public Function fvGetSubgroupLIst(ByVal Scon As String, ByVal wusr As String, ByVal wpwd As String) As DataSet
+        Return GetDataSet(Scon, "select 'Company' as ""Type"", cm_cod as ""Code"", cm_nm as ""Name"" from commas " &
+            "union all select 'Group', ge_cod, ge_nm from genmas union all select 'Sub Group', sg_cod, sg_nm from sgroup order by 1, 3")
+    End Function
+
+    Private Const SubcatProducts As String = "select SC_COD, SC_NM, PM_COD, PM_NM, coalesce(ST_BRCOD, '') as BRCOD, PM_BARCODE as PARTNO, " &
+        "PM_SRT as ""Rate"", coalesce(sum(ST_QTY), 0) as ""Stock"", PM_CRT as C_PRICE from PROMAS join SUBCAT on SC_COD = PM_SUBCAT " &
+        "left join STOMAS on ST_COD = PM_COD where (@code = '' or SC_COD = @code) " &
+        "group by SC_COD, SC_NM, PM_COD, PM_NM, ST_BRCOD, PM_BARCODE, PM_SRT, PM_CRT order by SC_NM, PM_NM, BRCOD"
+
+    ''' <summary>The products of that sub category (all sub categories when blank), with rate and stock by branch.</summary>
+    Public Function fvGetSUBCATPRODUCTS(ByVal sCons As String, ByVal sCode As String, ByVal wusr As String, ByVal wpwd As String) As DataSet
+        Return GetDataSet(sCons, SubcatProducts, "code", Trim(sCode))
+    End Function
+
+    ''' <summary>The substitutes of a sub category: the same as fvGetSUBCATPRODUCTS.</summary>
+    Public Function fvGetSUBPRODUCTS(ByVal sCons As String, ByVal sCode As String, ByVal wusr As String, ByVal wpwd As String) As DataSet
+        Return GetDataSet(sCons, SubcatProducts, "code", Trim(sCode))
+    End Function
+
+    ''' <summary>Each combo pack with the items it is made of (Combo, ComboName, SlNo, Code, Name, Qty, Rate).</summary>
+    Public Function fvGetCombolist(ByVal sC As String) As DataSet
+        Return GetDataSet(sC, "select co_pmcod || ' ' || coalesce(c.pm_nm, '') as ""Combo"", cd_slno as ""SlNo"", cd_pmcod as ""Code"", " &
+            "i.pm_nm as ""Name"", cd_qty as ""Qty"", co_srt as ""ComboRate"", co_dtf as ""From"", co_dtt as ""To"" from combopack " &
+            "join combodet on cd_coid = co_id left join promas c on c.pm_cod = co_pmcod left join promas i on i.pm_cod = cd_pmcod " &
+            "order by co_pmcod, cd_slno")
+    End Function
 End Class
 End Namespace

@@ -14,8 +14,8 @@ create table offermas (
     om_qty float8,
     om_amt float8,
     om_dis float8,
-    om_dtf date,
-    om_dtt date
+    om_dtf timestamp,
+    om_dtt timestamp
 );
 
 -- The codes an offer is linked to (fbAddOFFERLINKED, fvGetOfferlinked).
