@@ -561,5 +561,52 @@ Partial Public Class DBService
             "join combodet on cd_coid = co_id left join promas c on c.pm_cod = co_pmcod left join promas i on i.pm_cod = cd_pmcod " &
             "order by co_pmcod, cd_slno")
     End Function
+
+    ''' <summary>
+    ''' The combo pack of that product (co_pmcod, co_dtf, co_dtt, co_nrt, co_srt, co_mrp, pm_nm), and
+    ''' in RsDet its items (CO_SLNO, CO_PMCOD, PM_NM, CO_QTY).
+    ''' </summary>
+    Public Function fvGetCOMBOPACK(ByVal sCons As String, ByVal PMCOD As String, ByRef RsDet As DataSet) As DataSet
+        RsDet = GetDataSet(sCons, "select CD_SLNO as CO_SLNO, CD_PMCOD as CO_PMCOD, PM_NM, CD_QTY as CO_QTY from combodet " &
+            "join combopack on co_id = cd_coid left join promas on pm_cod = cd_pmcod where co_pmcod = @code order by cd_slno", "code", Trim(PMCOD))
+        Return GetDataSet(sCons, "select co_pmcod, co_dtf, co_dtt, co_nrt, co_srt, co_mrp, pm_nm from combopack " &
+            "left join promas on pm_cod = co_pmcod where co_pmcod = @code", "code", Trim(PMCOD))
+    End Function
+
+    ''' <summary>
+    ''' Adds or (when the combo exists) updates a combo pack from a serialised ClassCompopack and puts
+    ''' its items (rxml: DocumentElement/Table with CO_SLNO, CO_PMCOD, CO_QTY) in place. The pack's
+    ''' id, or 0 when it was not saved.
+    ''' </summary>
+    Public Function fbAddCombopack(ByVal Ts As String, ByVal sCons As String, ByVal rxml As String, ByVal Usr As String) As Double
+        Try
+            Dim X As New XmlData(Ts)
+            If X.Text("TrhPmcod") = "" Then Return 0
+            Dim Pars() As Object = {"cod", X.Text("TrhPmcod"), "dtf", XmlConvert.ToDateTime(X.Text("TrhDtf"), XmlDateTimeSerializationMode.Unspecified),
+                "dtt", XmlConvert.ToDateTime(X.Text("TrhDtt"), XmlDateTimeSerializationMode.Unspecified), "nrt", X.Num("TrhNrt"),
+                "srt", X.Num("TrhSrt"), "mrp", X.Num("TrhMrp"), "tps", X.Num("TrhTps"), "qty", X.Num("TrhQty"), "usr", Usr}
+            Dim Id As Object
+            Using Cn As NpgsqlConnection = Connect(sCons)
+                Using Tr As NpgsqlTransaction = Cn.BeginTransaction()
+                    Id = Command(Cn, "insert into combopack (co_pmcod, co_dtf, co_dtt, co_nrt, co_srt, co_mrp, co_tps, co_qty, co_usr) " &
+                        "values (@cod, @dtf, @dtt, @nrt, @srt, @mrp, @tps, @qty, @usr) on conflict (co_pmcod) do update set co_dtf = @dtf, " &
+                        "co_dtt = @dtt, co_nrt = @nrt, co_srt = @srt, co_mrp = @mrp, co_tps = @tps, co_qty = @qty, co_usr = @usr returning co_id",
+                        Pars).ExecuteScalar()
+                    Run(Cn, "delete from combodet where cd_coid = @id", "id", Id)
+                    For Each R As XmlData In TableRows(rxml)
+                        If R.Text("CO_PMCOD") <> "" Then
+                            Run(Cn, "insert into combodet (cd_coid, cd_slno, cd_pmcod, cd_qty) values (@id, @sn, @pm, @qty)",
+                                "id", Id, "sn", R.Int("CO_SLNO"), "pm", R.Text("CO_PMCOD"), "qty", R.Num("CO_QTY"))
+                        End If
+                    Next
+                    Tr.Commit()
+                End Using
+            End Using
+            Return CDbl(Id)
+        Catch ex As Exception
+            Console.Error.WriteLine("fbAddCombopack: " & ex.Message)
+            Return 0
+        End Try
+    End Function
 End Class
 End Namespace
