@@ -608,5 +608,49 @@ Partial Public Class DBService
             Return 0
         End Try
     End Function
+
+    ''' <summary>A customer's contract rates (RT_PC, RT_PN, RT_SRT, RT_RATE, RT_DTF, RT_DTT).</summary>
+    Public Function fvGetCONPRICE(ByVal C As String, ByVal CODE As String, ByVal WUSR As String, ByVal WPWD As String) As DataSet
+        Return GetDataSet(C, "select RT_PMCOD as RT_PC, PM_NM as RT_PN, PM_SRT as RT_SRT, RT_RATE, RT_DTF, RT_DTT from rtcont " &
+            "left join promas on pm_cod = rt_pmcod where rt_accod = @code order by rt_id", "code", Trim(CODE))
+    End Function
+
+    ''' <summary>
+    ''' Puts the Rate Contract grid (XHEAD: DocumentElement/Table with RT_PC, RT_RATE, RT_DTF,
+    ''' RT_DTT) in place of the customer's contract rates. "1" when saved, else the reason.
+    ''' </summary>
+    Public Function fSAddCONPRICE(ByVal CODE As String, ByVal ID As Double, ByVal XHEAD As String, ByVal sCons As String,
+                                  ByVal wusr As String, ByVal wpwd As String) As String
+        Try
+            Using Cn As NpgsqlConnection = Connect(sCons)
+                Using Tr As NpgsqlTransaction = Cn.BeginTransaction()
+                    Run(Cn, "delete from rtcont where rt_accod = @code", "code", Trim(CODE))
+                    For Each R As XmlData In TableRows(XHEAD)
+                        If R.Text("RT_PC") <> "" Then
+                            Run(Cn, "insert into rtcont (rt_accod, rt_acid, rt_pmcod, rt_rate, rt_dtf, rt_dtt) values (@code, @id, @pm, @rate, " &
+                                "cast(@dtf as text)::timestamp, cast(@dtt as text)::timestamp)", "code", Trim(CODE), "id", CInt(ID),
+                                "pm", R.Text("RT_PC"), "rate", R.Num("RT_RATE"), "dtf", R.Text("RT_DTF"), "dtt", R.Text("RT_DTT"))
+                        End If
+                    Next
+                    Tr.Commit()
+                End Using
+            End Using
+            Return "1"
+        Catch ex As Exception
+            Console.Error.WriteLine("fSAddCONPRICE: " & ex.Message)
+            Return ex.Message
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' The product of that code as fvGetProMas gives it, with the customer's contract rate on that
+    ''' date (rt_rate, 0 when there is none).
+    ''' </summary>
+    Public Function fvGetProMasconprice(ByVal sCons As String, ByVal pmcod As String, ByVal Code As String, ByVal dt As String,
+                                        ByVal wusr As String, ByVal wpwd As String) As DataSet
+        Return GetDataSet(sCons, "select promas.*, coalesce((select rt_rate from rtcont where rt_pmcod = pm_cod and rt_accod = @cus " &
+            "and cast(@dt as text)::timestamp between rt_dtf and rt_dtt order by rt_id desc limit 1), 0) as rt_rate from promas where pm_cod = @code",
+            "code", Trim(pmcod), "cus", Trim(Code), "dt", Replace(Trim(dt), "/", "-"))
+    End Function
 End Class
 End Namespace
