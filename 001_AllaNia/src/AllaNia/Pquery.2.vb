@@ -11,7 +11,7 @@ Partial Public Class Pquery
     ''' GridControl1, and the stock ledger fetched for printing. Cost fields are masked or hidden
     ''' when m_ShowCost is 0.
     ''' </summary>
-    Dim Psrdatafn As ClassPurchaseReportfn
+    Dim Psrdatafn As New ClassPurchaseReportfn
     Dim Crow As Double
     Dim M_Dt As DataTable
     Private Ledcode As String

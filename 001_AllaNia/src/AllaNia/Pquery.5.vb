@@ -2,8 +2,8 @@ Imports DevExpress.XtraGrid.Views.Grid
 Namespace allaNia
 Partial Public Class Pquery
     Inherits System.Windows.Forms.Form
-    Dim Csrdatafn As ClassSalesReportfn
-    Dim Supdata As ClassAcmas
+    Dim Csrdatafn As New ClassSalesReportfn
+    Dim Supdata As New ClassAcmas
     Dim Mrow As Integer
     'Ledger Entries
     Private Sub GridV()

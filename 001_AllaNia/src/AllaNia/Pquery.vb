@@ -19,16 +19,16 @@ Partial Public Class Pquery
     Friend WithEvents GridBrstock As DevExpress.XtraGrid.Views.Grid.GridView
     Friend WithEvents CardView1 As DevExpress.XtraGrid.Views.Card.CardView
 
-    Dim Procatdata As ClassProcat
-    Dim ProcatdataFn As ClassProcatFn
-    Dim prodata As ClassProduct
-    Dim prodatafn As ClassProductFn
-    Dim compdata As ClassCompany
-    Dim compdatafn As ClassCompanyFn
-    Dim gendata As ClassGeneric
-    Dim gendatafn As ClassGenericFn
-    Private stodata As ClassStock
-    Private stodatafn As ClassStockFn
+    Dim Procatdata As New ClassProcat
+    Dim ProcatdataFn As New ClassProcatFn
+    Dim prodata As New ClassProduct
+    Dim prodatafn As New ClassProductFn
+    Dim compdata As New ClassCompany
+    Dim compdatafn As New ClassCompanyFn
+    Dim gendata As New ClassGeneric
+    Dim gendatafn As New ClassGenericFn
+    Private stodata As New ClassStock
+    Private stodatafn As New ClassStockFn
     Dim Stid As Double
     Dim SeaString As String
     Sub Clearall()

@@ -308,10 +308,10 @@ Public Class ProInfo
         Dim Stock As String
         ' All three grid columns hold strings, so the numbers shown are the text that TransformN
         ' produced.
-        dtGrid.Columns.Add(New DataColumn("ST_BRCOD", GetType(String)))
-        dtGrid.Columns.Add(New DataColumn("NAME", GetType(String)))
+        dtGrid.Columns.Add(New DataColumn("st_brcod", GetType(String)))
+        dtGrid.Columns.Add(New DataColumn("name", GetType(String)))
 
-        dtGrid.Columns.Add(New DataColumn("ST_QTY", GetType(String)))
+        dtGrid.Columns.Add(New DataColumn("st_qty", GetType(String)))
         dgvstock.DataSource = dtGrid
         SpmasdataFn.GetStoMas(txtCode.Text, DtStock)
         Dim DQtyrow1 As DataRow
