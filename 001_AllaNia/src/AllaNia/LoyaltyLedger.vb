@@ -228,7 +228,7 @@ Public Class LoyaltyLedger
             If s_flg = "*" Then
                 e.Appearance.BackColor = Color.LightBlue
                 e.Appearance.ForeColor = Color.Black
-                e.Appearance.Font = New Font(e.Appearance.Font, FontStyle.Bold)
+                e.Appearance.Font = New Font(e.Appearance.Font, Drawing.FontStyle.Bold)
             End If
         Catch ex As Exception
         End Try
