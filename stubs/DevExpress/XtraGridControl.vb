@@ -21,6 +21,7 @@ Namespace DevExpress.XtraGrid
         Private m_DataSource As Object
         Private m_MainView As BaseView
         Private m_LayoutPending As Boolean
+        Private m_FooterPending As Boolean
 
         Public Sub New()
             m_Grid = New GridInnerView(Me) With {.Dock = DockStyle.Fill, .AutoGenerateColumns = False, .VirtualMode = True,
@@ -100,11 +101,16 @@ Namespace DevExpress.XtraGrid
             If IsHandleCreated Then BeginInvoke(action) Else action()
         End Sub
 
+        ''' <summary>Works the footer out again once the code that changed the data has finished (once for many changes).</summary>
         Friend Sub ScheduleFooter()
-            If IsHandleCreated Then
-                BeginInvoke(New MethodInvoker(Sub() SetFooter(MainColumnView?.FooterText())))
-            Else
-                SetFooter(MainColumnView?.FooterText())
+            If Not IsHandleCreated Then
+                m_FooterPending = True
+            ElseIf Not m_FooterPending Then
+                m_FooterPending = True
+                BeginInvoke(New MethodInvoker(Sub()
+                                                  m_FooterPending = False
+                                                  SetFooter(MainColumnView?.FooterText())
+                                              End Sub))
             End If
         End Sub
 
@@ -133,6 +139,10 @@ Namespace DevExpress.XtraGrid
             ' The focused part of the grid answers to the grid's name, as the grid itself does.
             m_Grid.Name = Name
             MainColumnView?.EnsureLayout()
+            If m_FooterPending Then
+                m_FooterPending = False
+                SetFooter(MainColumnView?.FooterText())
+            End If
         End Sub
 
         Protected Overrides Sub OnGotFocus(e As EventArgs)
@@ -144,6 +154,9 @@ Namespace DevExpress.XtraGrid
         Friend Sub GridKeyDown(e As KeyEventArgs)
             m_MainView?.RaiseKeyDown(e)
             If Not e.Handled Then OnKeyDown(e)
+            If e.KeyCode = Keys.Space AndAlso Not e.Handled AndAlso m_Grid.CurrentCell IsNot Nothing AndAlso Not m_Grid.IsCurrentCellInEditMode Then
+                MainColumnView?.ToggleSelector(m_Grid.CurrentCell.RowIndex, m_Grid.CurrentCell.ColumnIndex)
+            End If
         End Sub
 
         Friend Sub GridKeyPress(e As KeyPressEventArgs)
@@ -154,6 +167,7 @@ Namespace DevExpress.XtraGrid
         Friend Sub GridClick(e As EventArgs)
             m_MainView?.RaiseClick(e)
             OnClick(e)
+            If m_Grid.ClickedCell.X >= 0 AndAlso m_Grid.ClickedCell.Y >= 0 Then MainColumnView?.ToggleSelector(m_Grid.ClickedCell.Y, m_Grid.ClickedCell.X)
         End Sub
 
         Friend Sub GridDoubleClick(e As EventArgs)
@@ -289,6 +303,19 @@ Namespace DevExpress.XtraGrid
             End If
             Return MyBase.ProcessDialogKey(keyData)
         End Function
+
+        ''' <summary>The cell (column, row) the last mouse press was on; (-1, -1) outside the cells.</summary>
+        Friend ClickedCell As New Point(-1, -1)
+
+        Protected Overrides Sub OnCellMouseDown(e As DataGridViewCellMouseEventArgs)
+            ClickedCell = New Point(e.ColumnIndex, e.RowIndex)
+            MyBase.OnCellMouseDown(e)
+        End Sub
+
+        Protected Overrides Sub OnMouseDown(e As MouseEventArgs)
+            ClickedCell = New Point(-1, -1)
+            MyBase.OnMouseDown(e)
+        End Sub
 
         Protected Overrides Sub OnClick(e As EventArgs)
             MyBase.OnClick(e)
