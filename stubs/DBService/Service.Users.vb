@@ -98,8 +98,8 @@ Partial Public Class DBService
     ''' same table as the result.
     ''' </summary>
     Public Function fvGetLEDLOCK(ByVal sCons As String, ByVal sCode As String, ByRef RsDet As DataSet, ByVal wusr As String, ByVal wpwd As String) As DataSet
-        RsDet = GetDataSet(sCons, "select ll_accod as ""LL_ACCOD"", ac_nm as ""AC_NM"", ll_acid as ""LL_ACID"" from ledlock " &
-            "left join acmas on ac_id = ll_acid where ll_usr = @usr order by ll_sn", "usr", Trim(sCode))
+        RsDet = GetDataSet(sCons, "select LL_ACCOD, AC_NM, LL_ACID from ledlock left join acmas on AC_ID = LL_ACID " &
+            "where LL_USR = @usr order by LL_SN", "usr", Trim(sCode))
         Return RsDet
     End Function
 

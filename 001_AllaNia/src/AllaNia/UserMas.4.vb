@@ -678,9 +678,9 @@ Partial Public Class UserMas
     Private Sub CmdDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdDelete.Click
         If MsgBox("User " & txtName.Text & " will be deleted", MsgBoxStyle.OkCancel + MsgBoxStyle.DefaultButton2 + MsgBoxStyle.Information) = MsgBoxResult.Ok Then
             Userdata.UsrName = Trim(txtName.Text)
-            ' A True result is treated as failure. The form is cleared whether or not the deletion
-            ' was confirmed.
-            If UserdataFn.DeleteData(Trim(txtName.Text)) = True Then
+            ' DeleteData is True when the user was deleted. The form is cleared whether or not the
+            ' deletion was confirmed.
+            If UserdataFn.DeleteData(Trim(txtName.Text)) = False Then
                 MsgBox("Cannot Delete")
             End If
         End If
