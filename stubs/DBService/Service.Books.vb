@@ -1,0 +1,229 @@
+' Stand-in for the DBService web service: the web methods of the account books (ledgers, day book,
+' outstanding, payment and unadjusted statements, saved report layouts), which read the ledger, nar
+' and col tables of sql/accounts.vouchers.sql and the reportformat table of sql/accounts.books.sql.
+Imports System.Globalization
+Imports System.Xml
+Imports Npgsql
+
+Namespace allaNia.DBService
+Partial Public Class DBService
+
+    ' Adjustment postings of discounts, which the books show with their vouchers' own lines.
+    Private Const DiscountTypes As String = "('RD', 'PD', 'JD', 'SD', 'TD', 'Cd')"
+
+    ''' <summary>
+    ''' The branches a report asks for: one code, "" for every branch, or the client's list
+    ''' (DataTable.WriteXml of BRCOD rows). Nothing means every branch.
+    ''' </summary>
+    Private Function BranchCodes(ByVal Brcod As String) As String()
+        Brcod = Trim(Brcod)
+        If Brcod = "" Then Return Nothing
+        If Not Brcod.StartsWith("<") Then Return New String() {UCase(Brcod)}
+        Dim Codes As New List(Of String)
+        Dim Doc As New XmlDocument
+        Doc.LoadXml(Brcod)
+        For Each N As XmlNode In Doc.GetElementsByTagName("BRCOD")
+            If Trim(N.InnerText) <> "" Then Codes.Add(UCase(Trim(N.InnerText)))
+        Next
+        Return Codes.ToArray()
+    End Function
+
+    ''' <summary>A date as the client sends it (yyyy-MM-dd or yyyy/MM/dd).</summary>
+    Private Function BookDate(ByVal S As String) As DateTime
+        Dim D As DateTime
+        If DateTime.TryParseExact(Trim(S), New String() {"yyyy-MM-dd", "yyyy/MM/dd", "dd/MM/yyyy", "yyyy-MM-ddTHH:mm:ss"},
+                CultureInfo.InvariantCulture, DateTimeStyles.None, D) Then Return D
+        Return DateTime.Parse(S, CultureInfo.InvariantCulture)
+    End Function
+
+    ''' <summary>A balance as the ledgers print it: the amount with Dr (debit) or Cr (credit).</summary>
+    Private Function DrCr(ByVal Bal As Double) As String
+        If Math.Abs(Bal) < 0.005 Then Return "0.00"
+        Return Math.Abs(Bal).ToString("0.00", CultureInfo.InvariantCulture) & If(Bal > 0, " Dr", " Cr")
+    End Function
+
+    ''' <summary>The short label of a voucher type, as the day book shows it.</summary>
+    Private Function VouLabel(ByVal Vtyp As String) As String
+        Select Case Vtyp
+            Case "01", "50", "M1", "RD" : Return "Rv"
+            Case "02" : Return "Sv"
+            Case "03", "55", "M3", "PD" : Return "Pv"
+            Case "04" : Return "Pu"
+            Case "05", "JD", "MJ", "JX", "JY" : Return "Jv"
+            Case "06" : Return "Pr"
+            Case "07", "SD" : Return "Sr"
+            Case "60" : Return "Cv"
+            Case "Op" : Return "Ob"
+            Case "OC" : Return "Cn"
+            Case "OD" : Return "Dn"
+            Case Else : Return Vtyp
+        End Select
+    End Function
+
+#Region "Ledgers"
+    ' Each ledger line with the account on the other side of its voucher (le_opc, or else the
+    ' first line of the other side) as its particulars.
+    Private Const LedgerLines As String = "select le_dt, le_vtyp, le_vn, le_sn, le_tc, le_amt, le_amt * le_trn as bal, le_rn, le_chn, le_rem, " &
+        "le_bc, br_nm, na_nar, a.ac_cod, a.ac_nm, a.ac_pl, a.ac_untyp, " &
+        "coalesce(o.ac_nm, (select x.ac_nm from ledger y join acmas x on x.ac_id = y.le_acid where y.le_vtyp = l.le_vtyp and y.le_vn = l.le_vn " &
+        "and y.le_tc <> l.le_tc order by y.le_sn limit 1)) as particulars " &
+        "from ledger l join acmas a on a.ac_id = l.le_acid left join acmas o on o.ac_cod = nullif(l.le_opc, '') and o.ac_cod <> a.ac_cod " &
+        "left join brmas on br_cod = l.le_bc left join nar on na_vtyp = l.le_vtyp and na_vn = l.le_vn "
+
+    ''' <summary>
+    ''' The ledgers of the accounts Cf to Ct between the dates, in branch Brcod ("" every branch) and,
+    ''' with Unit not 0, in the branches of that business unit: per account an opening balance row,
+    ''' its lines with the running balance, and a closing balance row (s_flg "*").
+    ''' </summary>
+    Private Function LedgerBook(ByVal C As String, ByVal FromDt As String, ByVal ToDt As String, ByVal Brcod As String, ByVal Cf As String,
+            ByVal Ct As String, ByVal Unit As Integer) As DataSet
+        Dim Bcs() As String = BranchCodes(Brcod)
+        Dim Where As String = "where a.ac_cod between @cf and @ct and (cast(@bcs as citext[]) is null or l.le_bc = any(cast(@bcs as citext[]))) " &
+            "and (@unit = 0 or l.le_bc in (select br_cod from brmas where br_bunit = @unit)) "
+        Dim Pars() As Object = {"cf", UCase(Trim(Cf)), "ct", UCase(Trim(If(Trim(Ct) = "", Cf, Ct))), "bcs", Bcs, "unit", Unit,
+            "f", BookDate(FromDt), "t", BookDate(ToDt)}
+        Dim Opening As DataSet
+        Dim Lines As DataSet
+        Using Cn As NpgsqlConnection = Connect(C)
+            Opening = Fill(Cn, "select a.ac_cod, a.ac_nm, a.ac_pl, a.ac_untyp, coalesce(sum(le_amt * le_trn), 0) as opb from ledger l " &
+                "join acmas a on a.ac_id = l.le_acid " & Where & "and l.le_dt < @f group by a.ac_cod, a.ac_nm, a.ac_pl, a.ac_untyp", "", Pars)
+            Lines = Fill(Cn, LedgerLines & Where & "and l.le_dt >= @f and l.le_dt < @t + interval '1 day' " &
+                "order by a.ac_cod, l.le_dt, l.le_vtyp, l.le_vn, l.le_sn", "", Pars)
+        End Using
+
+        Dim T As New DataTable("Table")
+        For Each Nm As String In New String() {"Date", "VouNo", "Particulars"}
+            T.Columns.Add(Nm, GetType(String))
+        Next
+        T.Columns.Add("Debit", GetType(Double))
+        T.Columns.Add("Credit", GetType(Double))
+        For Each Nm As String In New String() {"Balance", "ChequeNo", "RefNo", "Narration", "Remark", "Description", "Branch", "BrCode",
+                "Achead", "UNTYP", "s_flg", "s_slno", "s_vtyp", "s_vou"}
+            T.Columns.Add(Nm, GetType(String))
+        Next
+
+        ' The accounts in code order, each with its opening balance (0 when it had no earlier lines).
+        Dim Accounts As New SortedDictionary(Of String, DataRow)(StringComparer.OrdinalIgnoreCase)
+        For Each R As DataRow In Opening.Tables(0).Rows
+            Accounts(R("ac_cod").ToString()) = R
+        Next
+        For Each R As DataRow In Lines.Tables(0).Rows
+            If Not Accounts.ContainsKey(R("ac_cod").ToString()) Then Accounts(R("ac_cod").ToString()) = R
+        Next
+        Dim F As DateTime = BookDate(FromDt)
+        Dim Tt As DateTime = BookDate(ToDt)
+        For Each Cod As String In Accounts.Keys
+            Dim A As DataRow = Accounts(Cod)
+            Dim Head As String = Trim(A("ac_nm").ToString()) & " " & Trim(A("ac_pl").ToString())
+            Dim Untyp As String = Trim(A("ac_untyp").ToString())
+            Dim Bal As Double = If(A.Table.Columns.Contains("opb"), CDbl(A("opb")), 0)
+            T.Rows.Add(F.ToString("dd/MM/yyyy"), "", "Opening Balance", If(Bal > 0, Bal, 0), If(Bal < 0, -Bal, 0), DrCr(Bal), "", "", "", "", "",
+                "", "", Head, Untyp, "*", "0", "", "0")
+            Dim Dr, Cr As Double
+            For Each R As DataRow In Lines.Tables(0).Select("ac_cod = '" & Cod.Replace("'", "''") & "'")
+                Dim Amt As Double = CDbl(R("le_amt"))
+                Bal += CDbl(R("bal"))
+                If R("le_tc").ToString() = "1" Then Dr += Amt Else Cr += Amt
+                Dim Chn As String = Trim(R("le_chn").ToString())
+                T.Rows.Add(CDate(R("le_dt")).ToString("dd/MM/yyyy"), VouLabel(R("le_vtyp").ToString()) & " " & R("le_vn").ToString(),
+                    Trim(R("particulars").ToString()), If(R("le_tc").ToString() = "1", Amt, 0), If(R("le_tc").ToString() = "1", 0, Amt), DrCr(Bal),
+                    If(Chn <> "", Chn, Trim(R("le_rn").ToString())), Trim(R("le_rn").ToString()), Trim(R("na_nar").ToString()),
+                    Trim(R("le_rem").ToString()), VouLabel(R("le_vtyp").ToString()), Trim(R("br_nm").ToString()), Trim(R("le_bc").ToString()),
+                    Head, Untyp, "", R("le_sn").ToString(), R("le_vtyp").ToString(), R("le_vn").ToString())
+            Next
+            T.Rows.Add(Tt.ToString("dd/MM/yyyy"), "", "Closing Balance", If(Bal > 0, Bal, 0), If(Bal < 0, -Bal, 0), DrCr(Bal), "", "", "", "", "",
+                "", "", Head, Untyp, "*", "0", "", "0")
+        Next
+        Dim Ds As New DataSet
+        Ds.Tables.Add(T)
+        Return Ds
+    End Function
+
+    Public Function fvGetLEDGERUNITWISE(ByVal C As String, ByVal FromDt As String, ByVal ToDt As String, ByRef Brcod As String, ByVal Cf As String, ByVal Ct As String, ByVal sort As String, ByVal UNIT As Integer) As DataSet
+        Return LedgerBook(C, FromDt, ToDt, Brcod, Cf, Ct, UNIT)
+    End Function
+
+    Public Function fvGetLEDGERNEW(ByVal C As String, ByVal FromDt As String, ByVal ToDt As String, ByRef Brcod As String, ByVal Cf As String, ByVal Ct As String, ByVal sort As String) As DataSet
+        Return LedgerBook(C, FromDt, ToDt, Brcod, Cf, Ct, 0)
+    End Function
+
+    ''' <summary>
+    ''' The lines of account Code (every account when blank) between the dates, in branch Brcod,
+    ''' whose voucher narration holds Nar, with the account's name and place and the branch name.
+    ''' </summary>
+    Public Function fvGetNARLEDGER(ByVal sCons As String, ByVal Nar As String, ByVal Dtf As Date, ByVal Dtt As Date, ByVal Code As String, ByVal Brcod As String, ByVal wusr As String, ByVal wpwd As String) As DataSet
+        Return GetDataSet(sCons, "select le_dt, le_vtyp, le_vn, le_sn, le_rn, le_tc, le_amt, le_rem, na_nar, br_nm, ac_cod, ac_nm, ac_pl, le_bc " &
+            "from ledger join acmas on ac_id = le_acid left join nar on na_vtyp = le_vtyp and na_vn = le_vn left join brmas on br_cod = le_bc " &
+            "where (cast(@cod as text) = '' or ac_cod = @cod) and (cast(@bc as text) = '' or le_bc = @bc) and le_dt >= @f and le_dt < @t + interval '1 day' " &
+            "and coalesce(na_nar, '') like '%' || @nar || '%' order by le_dt, le_vtyp, le_vn, le_sn",
+            "cod", Trim(Code), "bc", Trim(Brcod), "f", Dtf.Date, "t", Dtt.Date, "nar", Trim(Nar))
+    End Function
+#End Region
+
+#Region "Day book"
+    ''' <summary>
+    ''' The cash balance (the account of sysc.sy_ca) before date Dt, in branch sBrcod ("" every
+    ''' branch), as opb.
+    ''' </summary>
+    Public Function fvGetOpb(ByVal sConnStr As String, ByVal Dt As Date, ByVal sBrcod As String) As DataSet
+        Return GetDataSet(sConnStr, "select coalesce(sum(le_amt * le_trn), 0) as opb from ledger " &
+            "where le_cod = (select sy_ca from sysc limit 1) and le_dt < @dt and (cast(@bc as text) = '' or le_bc = @bc)",
+            "dt", Dt.Date, "bc", UCase(Trim(sBrcod)))
+    End Function
+
+    ''' <summary>
+    ''' The voucher lines between the dates in branch Brcod, but for the cash account CASHCOD's own
+    ''' lines: ctyp 0 when the voucher moves cash (its lines are the cash receipts and payments),
+    ''' 1 otherwise; with the account's name and the voucher's narration.
+    ''' </summary>
+    Public Function fvGetDayBook4(ByVal sConnStr As String, ByVal FromDt As String, ByVal ToDt As String, ByRef Brcod As String, ByVal CASHCOD As String) As DataSet
+        Return GetDataSet(sConnStr, "select le_dt, le_vtyp, le_vn, le_sn, le_rn, le_tc, le_amt, le_rem, le_cod, ac_nm, na_nar, " &
+            "case when exists (select 1 from ledger c where c.le_vtyp = l.le_vtyp and c.le_vn = l.le_vn and c.le_cod = @cash) then 0 else 1 end as ctyp " &
+            "from ledger l left join acmas on ac_id = le_acid left join nar on na_vtyp = le_vtyp and na_vn = le_vn " &
+            "where le_dt >= @f and le_dt < @t + interval '1 day' and (cast(@bc as text) = '' or le_bc = @bc) and le_cod <> @cash and le_amt <> 0 " &
+            "order by le_dt, le_vtyp, le_vn, le_sn",
+            "cash", UCase(Trim(CASHCOD)), "f", BookDate(FromDt), "t", BookDate(ToDt), "bc", UCase(Trim(Brcod)))
+    End Function
+#End Region
+
+#Region "Report layouts"
+    ''' <summary>
+    ''' The saved grid layouts of report sTyp: with Sname "" one row per layout name, else the
+    ''' fields of layout Sname in their order.
+    ''' </summary>
+    Public Function Get_Reportformat(ByVal Sc As String, ByVal sTyp As String, ByVal Sname As String) As DataSet
+        If Trim(Sname) = "" Then
+            Return GetDataSet(Sc, "select distinct rf_name as ""RF_NAME"" from reportformat where rf_typ = @typ order by 1", "typ", Trim(sTyp))
+        End If
+        Return GetDataSet(Sc, "select rf_typ as ""RF_TYP"", rf_name as ""RF_NAME"", rf_fld as ""RF_FLD"", rf_visible as ""RF_VISIBLE"", " &
+            "rf_vindex as ""RF_VINDEX"", rf_grindex as ""RF_GRINDEX"", rf_width as ""RF_WIDTH"" from reportformat " &
+            "where rf_typ = @typ and rf_name = @nm order by rf_vindex, rf_id", "typ", Trim(sTyp), "nm", Trim(Sname))
+    End Function
+
+    ''' <summary>
+    ''' Saves layout Nm of report Typ from its fields (Tdet: CRF_FLD, CRF_VISIBLE, CRF_VINDEX,
+    ''' CRF_GRINDEX, CRF_WIDTH rows), in place of a layout of that name.
+    ''' </summary>
+    Public Function fbAddReportFormat(ByVal Typ As String, ByVal Nm As String, ByVal Tdet As String, ByVal sC As String) As String
+        Try
+            Using Cn As NpgsqlConnection = Connect(sC)
+                Using Tr As NpgsqlTransaction = Cn.BeginTransaction()
+                    Run(Cn, "delete from reportformat where rf_typ = @typ and rf_name = @nm", "typ", Trim(Typ), "nm", Trim(Nm))
+                    For Each R As Dictionary(Of String, String) In DetRows(Tdet)
+                        Run(Cn, "insert into reportformat (rf_typ, rf_name, rf_fld, rf_visible, rf_vindex, rf_grindex, rf_width) " &
+                            "values (@typ, @nm, @fld, @vis, @vindex, @grindex, @width)", "typ", Trim(Typ), "nm", Trim(Nm), "fld", Field(R, "CRF_FLD"),
+                            "vis", Field(R, "CRF_VISIBLE"), "vindex", CInt(Val(Field(R, "CRF_VINDEX"))), "grindex", CInt(Val(Field(R, "CRF_GRINDEX"))),
+                            "width", CInt(Val(Field(R, "CRF_WIDTH"))))
+                    Next
+                    Tr.Commit()
+                End Using
+            End Using
+            Return "1"
+        Catch ex As Exception
+            Console.Error.WriteLine("fbAddReportFormat: " & ex.Message)
+            Return ex.Message
+        End Try
+    End Function
+#End Region
+End Class
+End Namespace
