@@ -149,13 +149,14 @@ Partial Public Class DBService
 
     ''' <summary>
     ''' The lines of account Code (every account when blank) between the dates, in branch Brcod,
-    ''' whose voucher narration holds Nar, with the account's name and place and the branch name.
+    ''' whose voucher narration holds Nar, each with the account on the other side as ac_nm and the
+    ''' branch name.
     ''' </summary>
     Public Function fvGetNARLEDGER(ByVal sCons As String, ByVal Nar As String, ByVal Dtf As Date, ByVal Dtt As Date, ByVal Code As String, ByVal Brcod As String, ByVal wusr As String, ByVal wpwd As String) As DataSet
-        Return GetDataSet(sCons, "select le_dt, le_vtyp, le_vn, le_sn, le_rn, le_tc, le_amt, le_rem, na_nar, br_nm, ac_cod, ac_nm, ac_pl, le_bc " &
-            "from ledger join acmas on ac_id = le_acid left join nar on na_vtyp = le_vtyp and na_vn = le_vn left join brmas on br_cod = le_bc " &
-            "where (cast(@cod as text) = '' or ac_cod = @cod) and (cast(@bc as text) = '' or le_bc = @bc) and le_dt >= @f and le_dt < @t + interval '1 day' " &
-            "and coalesce(na_nar, '') like '%' || @nar || '%' order by le_dt, le_vtyp, le_vn, le_sn",
+        Return GetDataSet(sCons, "select le_dt, le_vtyp, le_vn, le_sn, le_rn, le_tc, le_amt, le_rem, na_nar, br_nm, ac_cod, particulars as ac_nm, le_bc " &
+            "from (" & LedgerLines & "where (cast(@cod as text) = '' or a.ac_cod = @cod) and (cast(@bc as text) = '' or l.le_bc = @bc) " &
+            "and l.le_dt >= @f and l.le_dt < @t + interval '1 day' and coalesce(na_nar, '') like '%' || @nar || '%') b " &
+            "order by le_dt, le_vtyp, le_vn, le_sn",
             "cod", Trim(Code), "bc", Trim(Brcod), "f", Dtf.Date, "t", Dtt.Date, "nar", Trim(Nar))
     End Function
 #End Region
@@ -183,6 +184,162 @@ Partial Public Class DBService
             "where le_dt >= @f and le_dt < @t + interval '1 day' and (cast(@bc as text) = '' or le_bc = @bc) and le_cod <> @cash and le_amt <> 0 " &
             "order by le_dt, le_vtyp, le_vn, le_sn",
             "cash", UCase(Trim(CASHCOD)), "f", BookDate(FromDt), "t", BookDate(ToDt), "bc", UCase(Trim(Brcod)))
+    End Function
+#End Region
+
+#Region "Outstanding"
+    ' The bills and unadjusted entries of the accounts as on @t: bills (tc "1") are the lines on
+    ' the account's bill side (debit for customers, credit for suppliers) less what vouchers up to
+    ' @t settled of them; unadjusted entries (tc "2", amounts negative) are the lines on the other
+    ' side less what of them was set against bills. {0} stands for the conditions on the lines.
+    Private Const OutstandingSelect As String = "select * from (" &
+        "select '1' as tc, a.ac_cod, a.ac_nm, a.ac_pl, gr_cod, gr_nm, coalesce(ad_crp, 0) as ac_crp, l.le_rn as billno, l.le_dt as bdate, " &
+        "max(coalesce(l.le_bdt, l.le_chdt, l.le_dt)) as le_chdt, sum(l.le_amt) as le_amt, l.le_bc as lebc, " &
+        "sum(l.le_amt) - coalesce((select sum(co_amt) from col where co_tc = l.le_tc and co_bno = l.le_rn and co_bdt = l.le_dt " &
+        "and co_acid = l.le_acid and co_brid = l.le_brid and co_dt < @t + interval '1 day'), 0) as amount, " &
+        "max(l.le_rem) as reference, max(coalesce(nullif(case when @mrep = 1 then ad_rc end, ''), l.le_rc)) as rep, " &
+        "max(l.le_vn) as s_vou, max(l.le_vtyp) as s_vtyp " &
+        "from ledger l join acmas a on a.ac_id = l.le_acid left join groupmas on gr_cod = a.ac_gc left join acaddress on ad_acid = a.ac_id " &
+        "where l.le_tc = case when a.ac_untyp = 'SC' then '2' else '1' end {0}" &
+        "group by a.ac_cod, a.ac_nm, a.ac_pl, gr_cod, gr_nm, ad_crp, l.le_acid, l.le_brid, l.le_bc, l.le_tc, l.le_rn, l.le_dt " &
+        "union all " &
+        "select '2', a.ac_cod, a.ac_nm, a.ac_pl, gr_cod, gr_nm, coalesce(ad_crp, 0), l.le_rn, l.le_dt, coalesce(l.le_bdt, l.le_chdt, l.le_dt), -l.le_amt, l.le_bc, " &
+        "-(l.le_amt - coalesce((select sum(co_amt - coalesce(co_ldis, 0)) from col where co_vtyp = l.le_vtyp and co_vn = l.le_vn and co_sn = l.le_sn " &
+        "and co_bno <> 'OAC' and co_dt < @t + interval '1 day'), 0)), l.le_rem, coalesce(nullif(case when @mrep = 1 then ad_rc end, ''), l.le_rc), l.le_vn, l.le_vtyp " &
+        "from ledger l join acmas a on a.ac_id = l.le_acid left join groupmas on gr_cod = a.ac_gc left join acaddress on ad_acid = a.ac_id " &
+        "where l.le_tc = case when a.ac_untyp = 'SC' then '1' else '2' end {0}" &
+        ") b left join repmas on rm_cod = rep where (cast(@rep as text) = '' or rep = @rep) "
+
+    ' The accounts, branches and dates of the lines an outstanding report reads.
+    Private Const OutstandingLines As String = "and (cast(@untyp as citext[]) is null or a.ac_untyp = any(cast(@untyp as citext[]))) and (cast(@cod as text) = '' or a.ac_cod = @cod) " &
+        "and (cast(@gc as text) = '' or a.ac_gc = @gc) and (cast(@bcs as citext[]) is null or l.le_bc = any(cast(@bcs as citext[]))) " &
+        "and l.le_dt < @t + interval '1 day' and l.le_amt <> 0 and l.le_vtyp not in " & DiscountTypes & " "
+
+    ''' <summary>
+    ''' The outstanding of the accounts of types Untyp (or account COD) as on ToDt in the branches
+    ''' Brcod, bill by bill ("O": bills less their settlements, and unadjusted entries) or from the
+    ''' ledger ("L": each account's balance set against its latest bills), with rep Repcod only
+    ''' (Mrep 1: the account's rep, else the bill's) and group Gcod only when given.
+    ''' </summary>
+    Private Function Outstanding(ByVal sConnStr As String, ByVal ToDt As String, ByVal Brcod As String, ByVal COD As String, ByVal ofrom As String,
+            ByVal Untyp() As String, ByVal Repcod As String, ByVal Mrep As Integer, ByVal Gcod As String) As DataSet
+        Dim Sql As String = String.Format(OutstandingSelect, OutstandingLines)
+        Dim Pars() As Object = {"t", BookDate(ToDt), "untyp", Untyp, "cod", UCase(Trim(COD)), "gc", Trim(Gcod), "bcs", BranchCodes(Brcod),
+            "mrep", Mrep, "rep", Trim(Repcod)}
+        Dim Ds As DataSet
+        Using Cn As NpgsqlConnection = Connect(sConnStr)
+            If UCase(Trim(ofrom)) = "L" Then
+                Ds = FromLedger(Fill(Cn, "select b.*, rm_nm as salesman, '' as s_flg from (" & Sql & ") b order by ac_cod, tc, bdate desc, billno desc", "", Pars))
+            Else
+                Ds = Fill(Cn, "select b.*, rm_nm as salesman, '' as s_flg from (" & Sql & ") b where abs(amount) > 0.001 order by ac_cod, tc, bdate, billno", "", Pars)
+            End If
+        End Using
+        Dim T As DataTable = Ds.Tables(0)
+        T.Columns.Add("days", GetType(Integer))
+        For Each R As DataRow In T.Rows
+            R("days") = CInt((BookDate(ToDt) - CDate(R("bdate")).Date).TotalDays)
+        Next
+        Ds.AcceptChanges()
+        Return Ds
+    End Function
+
+    ''' <summary>
+    ''' Outstanding from the ledger (All: every bill and entry of the accounts, latest first): each
+    ''' account's balance is set against its bills from the latest back; a balance on the other
+    ''' side is one unadjusted row of the latest entry.
+    ''' </summary>
+    Private Function FromLedger(ByVal All As DataSet) As DataSet
+        Dim Src As DataTable = All.Tables(0)
+        Dim T As DataTable = Src.Clone()
+        Dim Codes As New List(Of String)
+        For Each R As DataRow In Src.Rows
+            If Not Codes.Contains(R("ac_cod").ToString()) Then Codes.Add(R("ac_cod").ToString())
+        Next
+        For Each Cod As String In Codes
+            Dim Rows() As DataRow = Src.Select("ac_cod = '" & Cod.Replace("'", "''") & "'", "tc, bdate desc, billno desc")
+            Dim Bal As Double = 0
+            For Each R As DataRow In Rows
+                Bal += CDbl(R("le_amt"))
+            Next
+            If Math.Abs(Bal) < 0.001 Then Continue For
+            Dim Kept As New List(Of DataRow)
+            For Each R As DataRow In Rows
+                If Bal > 0 AndAlso R("tc").ToString() = "1" AndAlso Bal >= 0.001 Then
+                    Dim N As DataRow = T.NewRow()
+                    N.ItemArray = R.ItemArray
+                    N("amount") = Math.Min(Bal, CDbl(R("le_amt")))
+                    Bal -= CDbl(N("amount"))
+                    Kept.Insert(0, N)
+                ElseIf Bal < 0 AndAlso R("tc").ToString() = "2" Then
+                    Dim N As DataRow = T.NewRow()
+                    N.ItemArray = R.ItemArray
+                    N("amount") = Bal
+                    Kept.Add(N)
+                    Exit For
+                End If
+            Next
+            For Each N As DataRow In Kept
+                T.Rows.Add(N)
+            Next
+        Next
+        Dim Ds As New DataSet
+        Ds.Tables.Add(T)
+        Return Ds
+    End Function
+
+    ''' <summary>The accounts of the receivables: customers, or the account given whatever its type.</summary>
+    Private Function Receivable(ByVal COD As String) As String()
+        If Trim(COD) <> "" Then Return Nothing
+        Return New String() {"SD"}
+    End Function
+
+    Public Function GetOUTNEW(ByVal sConnStr As String, ByVal ToDt As String, ByVal Brcod As String, ByVal COD As String, ByVal ofrom As String, ByVal WsName As String, ByVal WsPwd As String) As DataSet
+        Return Outstanding(sConnStr, ToDt, Brcod, COD, ofrom, Receivable(COD), "", 0, "")
+    End Function
+
+    Public Function GetOUT(ByVal sConnStr As String, ByVal ToDt As String, ByVal Brcod As String, ByVal COD As String, ByVal ofrom As String, ByVal WsName As String, ByVal WsPwd As String) As DataSet
+        Return Outstanding(sConnStr, ToDt, Brcod, COD, ofrom, Receivable(COD), "", 0, "")
+    End Function
+
+    Public Function GetOUTREPNEW(ByVal sConnStr As String, ByVal ToDt As String, ByVal Brcod As String, ByVal COD As String, ByVal ofrom As String, ByVal Repcod As String, ByVal Mrep As Integer, ByVal WsName As String, ByVal WsPwd As String) As DataSet
+        Return Outstanding(sConnStr, ToDt, Brcod, COD, ofrom, Receivable(COD), Repcod, Mrep, "")
+    End Function
+
+    Public Function GetOUTREP(ByVal sConnStr As String, ByVal ToDt As String, ByVal Brcod As String, ByVal COD As String, ByVal ofrom As String, ByVal Repcod As String, ByVal Mrep As Integer, ByVal WsName As String, ByVal WsPwd As String) As DataSet
+        Return Outstanding(sConnStr, ToDt, Brcod, COD, ofrom, Receivable(COD), Repcod, Mrep, "")
+    End Function
+
+    Public Function GetoutgrpNEW(ByVal sConnStr As String, ByVal ToDt As String, ByVal Brcod As String, ByVal COD As String, ByVal Gcod As String, ByVal ofrom As String, ByVal MRep As Integer, ByVal WsName As String, ByVal WsPwd As String) As DataSet
+        Return Outstanding(sConnStr, ToDt, Brcod, COD, ofrom, Receivable(COD), "", MRep, Gcod)
+    End Function
+
+    ''' <summary>The suppliers' outstanding (the payables).</summary>
+    Public Function fvGetAcpay(ByVal sConnStr As String, ByVal ToDt As String, ByVal Brcod As String, ByVal COD As String, ByVal ofrom As String) As DataSet
+        Return Outstanding(sConnStr, ToDt, Brcod, COD, ofrom, New String() {"SC"}, "", 0, "")
+    End Function
+
+    ''' <summary>
+    ''' The suppliers' payments (their debit lines) between the dates in branch Brcod, each with the
+    ''' bills it settled (one row per col row; none when it settled nothing).
+    ''' </summary>
+    Public Function fvGetSUPPAY(ByVal sConnStr As String, ByVal FromDt As String, ByVal ToDt As String, ByRef Brcod As String) As DataSet
+        Return GetDataSet(sConnStr, "select le_vtyp, le_vn, le_sn, le_dt, ac_cod, ac_nm, le_rn, le_rem, le_amt, co_bno, co_bdt, co_amt " &
+            "from ledger join acmas on ac_id = le_acid left join col on co_vtyp = le_vtyp and co_vn = le_vn and co_sn = le_sn and co_bno <> 'OAC' " &
+            "where ac_untyp = 'SC' and le_tc = '1' and le_vtyp not in " & DiscountTypes & " and le_amt <> 0 and le_dt >= @f and le_dt < @t + interval '1 day' " &
+            "and (cast(@bc as text) = '' or le_bc = @bc) order by ac_cod, le_dt, le_vtyp, le_vn, le_sn, co_bdt",
+            "f", BookDate(FromDt), "t", BookDate(ToDt), "bc", UCase(Trim(Brcod)))
+    End Function
+
+    ''' <summary>
+    ''' What the suppliers' payments (of account COD, or every supplier) between the dates in branch
+    ''' Brcod left on account (their 'OAC' col rows).
+    ''' </summary>
+    Public Function fvGetUNADJPAY(ByVal sConnStr As String, ByVal FromDt As String, ByVal ToDt As String, ByVal Brcod As String, ByVal COD As String) As DataSet
+        Return GetDataSet(sConnStr, "select co_vtyp, co_vn, co_sn, co_dt, co_amt, le_rn, ac_cod, ac_nm, ac_pl from col join acmas on ac_id = co_acid " &
+            "left join ledger on le_vtyp = co_vtyp and le_vn = co_vn and le_sn = co_sn where co_bno = 'OAC' and ac_untyp = 'SC' " &
+            "and (cast(@cod as text) = '' or co_cod = @cod) and (cast(@bc as text) = '' or co_bc = @bc) and co_dt >= @f and co_dt < @t + interval '1 day' " &
+            "and co_amt > 0.001 order by co_dt, co_vtyp, co_vn, co_sn",
+            "cod", UCase(Trim(COD)), "bc", UCase(Trim(Brcod)), "f", BookDate(FromDt), "t", BookDate(ToDt))
     End Function
 #End Region
 
