@@ -63,7 +63,7 @@ Partial Public Class DBService
 #Region "Ledgers"
     ' Each ledger line with the account on the other side of its voucher (le_opc, or else the
     ' first line of the other side) as its particulars.
-    Private Const LedgerLines As String = "select le_dt, le_vtyp, le_vn, le_sn, le_tc, le_amt, le_amt * le_trn as bal, le_rn, le_chn, le_rem, " &
+    Private Const LedgerLines As String = "select le_id, le_dt, le_vtyp, le_vn, le_sn, le_tc, le_amt, le_amt * le_trn as bal, le_rn, le_chn, le_chdt, le_cdt, le_rem, " &
         "le_bc, br_nm, na_nar, a.ac_cod, a.ac_nm, a.ac_pl, a.ac_untyp, " &
         "coalesce(o.ac_nm, (select x.ac_nm from ledger y join acmas x on x.ac_id = y.le_acid where y.le_vtyp = l.le_vtyp and y.le_vn = l.le_vn " &
         "and y.le_tc <> l.le_tc order by y.le_sn limit 1)) as particulars " &
@@ -340,6 +340,170 @@ Partial Public Class DBService
             "and (cast(@cod as text) = '' or co_cod = @cod) and (cast(@bc as text) = '' or co_bc = @bc) and co_dt >= @f and co_dt < @t + interval '1 day' " &
             "and co_amt > 0.001 order by co_dt, co_vtyp, co_vn, co_sn",
             "cod", UCase(Trim(COD)), "bc", UCase(Trim(Brcod)), "f", BookDate(FromDt), "t", BookDate(ToDt))
+    End Function
+#End Region
+
+#Region "Account and bank reports"
+    ''' <summary>
+    ''' The balances of the accounts Cf to Ct ("" from the first, to the last) in branch Brcod:
+    ''' opening before FromDt (with Cum 1; else 0), debits and credits between the dates, and the
+    ''' closing balance; accounts whose closing balance is 0 are left out. Sorted by code ("C") or
+    ''' name.
+    ''' </summary>
+    Public Function fvGetSdOut(ByVal C As String, ByVal Cum As Integer, ByVal FromDt As String, ByVal ToDt As String, ByRef Brcod As String, ByVal Cf As String, ByVal Ct As String, ByVal sort As String) As DataSet
+        Return GetDataSet(C, "select * from (select ac_cod, ac_nm, ac_pl, gr_nm, " &
+            "coalesce(sum(case when le_dt < @f and @cum = 1 then le_amt * le_trn end), 0) as opb, " &
+            "coalesce(sum(case when le_dt >= @f and le_tc = '1' then le_amt end), 0) as debit, " &
+            "coalesce(sum(case when le_dt >= @f and le_tc = '2' then le_amt end), 0) as credit, " &
+            "coalesce(sum(case when le_dt >= @f or @cum = 1 then le_amt * le_trn end), 0) as balance " &
+            "from ledger join acmas on ac_id = le_acid left join groupmas on gr_cod = ac_gc " &
+            "where (cast(@cf as text) = '' or ac_cod >= @cf) and (cast(@ct as text) = '' or ac_cod <= @ct) " &
+            "and (cast(@bc as text) = '' or le_bc = @bc) and le_dt < @t + interval '1 day' " &
+            "group by ac_cod, ac_nm, ac_pl, gr_nm) b where abs(balance) > 0.001 " &
+            "order by case when @sort = 'C' then ac_cod else ac_nm end, ac_cod",
+            "cum", Cum, "f", BookDate(FromDt), "t", BookDate(ToDt), "cf", UCase(Trim(Cf)), "ct", UCase(Trim(Ct)), "bc", UCase(Trim(Brcod)),
+            "sort", UCase(Trim(sort)))
+    End Function
+
+    ''' <summary>
+    ''' The pass book of bank account Cf: its lines cleared (le_cdt) between the dates, in branch
+    ''' Brcod, by clearing date, with the account on the other side; Table1 holds the cleared
+    ''' balance before FromDt (opb).
+    ''' </summary>
+    Public Function fvGetPASSBOOK(ByVal sConnStr As String, ByVal FromDt As String, ByVal ToDt As String, ByRef Brcod As String, ByVal Cf As String, ByVal Wusr As String, ByVal Wpwd As String) As DataSet
+        Return GetDataSet(sConnStr, "select le_cdt, le_dt, le_vtyp, le_vn, le_chn, le_chdt, le_rn, particulars, le_tc, le_amt, na_nar from (" &
+            LedgerLines & "where a.ac_cod = @cod and (cast(@bc as text) = '' or l.le_bc = @bc) and l.le_cdt >= @f and l.le_cdt < @t + interval '1 day') b " &
+            "order by le_cdt, le_dt, le_vtyp, le_vn, le_sn; " &
+            "select coalesce(sum(le_amt * le_trn), 0) as opb from ledger where le_cod = @cod and (cast(@bc as text) = '' or le_bc = @bc) and le_cdt < @f",
+            "cod", UCase(Trim(Cf)), "bc", UCase(Trim(Brcod)), "f", BookDate(FromDt), "t", BookDate(ToDt))
+    End Function
+
+    ' The lines of a bank account not cleared as on @t (no clearing date, or a later one).
+    Private Const UnclearedLines As String = "select le_dt, le_vtyp, le_vn, le_sn, le_chn, le_chdt, le_rn, a.ac_cod, a.ac_nm, particulars, le_tc, " &
+        "case when le_tc = '1' then le_amt else 0 end as debit, case when le_tc = '2' then le_amt else 0 end as credit, le_bc from (" &
+        "select l.*, a.ac_cod, a.ac_nm, a.ac_untyp, coalesce(o.ac_nm, (select x.ac_nm from ledger y join acmas x on x.ac_id = y.le_acid " &
+        "where y.le_vtyp = l.le_vtyp and y.le_vn = l.le_vn and y.le_tc <> l.le_tc order by y.le_sn limit 1)) as particulars " &
+        "from ledger l join acmas a on a.ac_id = l.le_acid left join acmas o on o.ac_cod = nullif(l.le_opc, '') and o.ac_cod <> a.ac_cod) a " &
+        "where (cast(@cod as text) = '' and a.ac_untyp = 'BA' or a.ac_cod = @cod) and (cast(@bc as text) = '' or le_bc = @bc) " &
+        "and le_dt < @t + interval '1 day' and (le_cdt is null or le_cdt >= @t + interval '1 day') and le_amt <> 0 "
+
+    ''' <summary>
+    ''' The cheques of bank account Ct (every bank account when blank) not cleared as on ToDt, in
+    ''' branch Brcod.
+    ''' </summary>
+    Public Function GetUncleared(ByVal sConnStr As String, ByVal ToDt As String, ByRef Brcod As String, ByVal Ct As String) As DataSet
+        Return GetDataSet(sConnStr, UnclearedLines & "order by a.ac_cod, le_dt, le_vtyp, le_vn",
+            "cod", UCase(Trim(Ct)), "bc", UCase(Trim(Brcod)), "t", BookDate(ToDt))
+    End Function
+
+    ''' <summary>
+    ''' The lines of bank account Cod between the dates in branch Brcod for reconciliation, each
+    ''' with its id and clearing date: with Opt 0 only those not cleared as on dtt, else all.
+    ''' </summary>
+    Public Function fvGetBrsentry(ByVal sCons As String, ByVal dtf As String, ByVal dtt As String, ByVal Brcod As String, ByVal Cod As String, ByVal Opt As Integer, ByVal Wusr As String, ByVal Wpwd As String) As DataSet
+        Return GetDataSet(sCons, "select le_id, le_dt, le_vtyp, le_vn, le_chn, le_chdt, le_rn, particulars, " &
+            "case when le_tc = '1' then le_amt else 0 end as debit, case when le_tc = '2' then le_amt else 0 end as credit, le_cdt from (" &
+            LedgerLines &
+            "where a.ac_cod = @cod and (cast(@bc as text) = '' or l.le_bc = @bc) and l.le_dt >= @f and l.le_dt < @t + interval '1 day' " &
+            "and (@opt <> 0 or l.le_cdt is null or l.le_cdt >= @t + interval '1 day')) b order by le_dt, le_vtyp, le_vn, le_id",
+            "cod", UCase(Trim(Cod)), "bc", UCase(Trim(Brcod)), "f", BookDate(dtf), "t", BookDate(dtt), "opt", Opt)
+    End Function
+
+    ''' <summary>Sets (fLG "1") or clears the clearing date DT of ledger line ID.</summary>
+    Public Function fbUPD_BRSENT(ByVal DT As String, ByVal fLG As String, ByVal ID As Double, ByVal sCons As String, ByVal Wusr As String, ByVal Wpwd As String) As Boolean
+        Return Execute(sCons, "update ledger set le_cdt = case when @flg = '1' then cast(@dt as timestamp) end where le_id = @id",
+            "flg", Trim(fLG), "dt", If(Trim(fLG) = "1", BookDate(DT), Nothing), "id", CLng(ID)) > 0
+    End Function
+
+    ''' <summary>
+    ''' The balances of account acid (branch Brid, every branch when 0) as on ToDt: as per the books
+    ''' (bookbal), its uncleared debits and credits, and as per the bank (bankbal, the cleared lines).
+    ''' </summary>
+    Public Function GetBRSBAL(ByVal TS As String, ByVal ToDt As String, ByRef Brid As Double, ByVal acid As Double) As DataSet
+        Return GetDataSet(TS, "select coalesce(sum(le_amt * le_trn), 0) as bookbal, " &
+            "coalesce(sum(case when uncl and le_tc = '1' then le_amt end), 0) as uncleareddr, " &
+            "coalesce(sum(case when uncl and le_tc = '2' then le_amt end), 0) as unclearedcr, " &
+            "coalesce(sum(case when not uncl then le_amt * le_trn end), 0) as bankbal " &
+            "from (select le_amt, le_trn, le_tc, (le_cdt is null or le_cdt >= @t + interval '1 day') as uncl from ledger " &
+            "where le_acid = @acid and (@brid = 0 or le_brid = @brid) and le_dt < @t + interval '1 day') b",
+            "t", BookDate(ToDt), "acid", CLng(acid), "brid", CLng(Brid))
+    End Function
+
+    ''' <summary>
+    ''' The voucher lines of type Vtyp numbered Vf to Vt (Vt 0: no upper bound) between the dates in
+    ''' branch sBrcod, with their accounts, sides and narrations.
+    ''' </summary>
+    Public Function fvGetTrnList(ByVal sConnStr As String, ByVal sBrcod As String, ByVal Dtf As String, ByVal Dtt As String, ByVal Vtyp As String, ByVal Vf As Double, ByVal Vt As Double, ByVal Usr As String, ByVal Pwd As String) As DataSet
+        Return GetDataSet(sConnStr, "select le_dt, le_vtyp, le_vn, le_sn, ac_cod, ac_nm, case when le_tc = '1' then le_amt else 0 end as debit, " &
+            "case when le_tc = '2' then le_amt else 0 end as credit, le_rn, le_chn, le_rem, na_nar, le_bc " &
+            "from ledger join acmas on ac_id = le_acid left join nar on na_vtyp = le_vtyp and na_vn = le_vn " &
+            "where le_vtyp = @vtyp and le_vn >= @vf and (@vt = 0 or le_vn <= @vt) and le_dt >= @f and le_dt < @t + interval '1 day' " &
+            "and (cast(@bc as text) = '' or le_bc = @bc) order by le_dt, le_vn, le_sn",
+            "vtyp", Trim(Vtyp), "vf", Vf, "vt", Vt, "f", BookDate(Dtf), "t", BookDate(Dtt), "bc", UCase(Trim(sBrcod)))
+    End Function
+
+    ''' <summary>
+    ''' The day's business between the dates in branch Brcod: per date and voucher type the number
+    ''' of vouchers and their total (the debit side).
+    ''' </summary>
+    Public Function fvGetDaytrn(ByVal sConnStr As String, ByVal FromDt As String, ByVal ToDt As String, ByRef Brcod As String) As DataSet
+        Return GetDataSet(sConnStr, "select le_dt, le_vtyp, count(distinct le_vn) as nos, sum(case when le_tc = '1' then le_amt else 0 end) as amount " &
+            "from ledger where le_dt >= @f and le_dt < @t + interval '1 day' and (cast(@bc as text) = '' or le_bc = @bc) " &
+            "and le_vtyp not in " & DiscountTypes & " group by le_dt, le_vtyp order by le_dt, le_vtyp",
+            "f", BookDate(FromDt), "t", BookDate(ToDt), "bc", UCase(Trim(Brcod)))
+    End Function
+
+    ''' <summary>
+    ''' The extract of the accounts Cf to Ct between the dates in branch Brcod: their ledgers, with
+    ''' the opening balance rows when Opb is "Y".
+    ''' </summary>
+    Public Function fvGetEXTRACT(ByVal C As String, ByVal FromDt As String, ByVal ToDt As String, ByRef Brcod As String, ByVal Cf As String, ByVal Ct As String, ByVal sort As String, ByVal Opb As String, ByVal Opt As String) As DataSet
+        Dim Ds As DataSet = LedgerBook(C, FromDt, ToDt, Brcod, Cf, Ct, 0)
+        If UCase(Trim(Opb)) <> "Y" Then
+            For Each R As DataRow In Ds.Tables(0).Select("Particulars = 'Opening Balance' and s_flg = '*'")
+                R.Delete()
+            Next
+            Ds.AcceptChanges()
+        End If
+        Return Ds
+    End Function
+
+    ''' <summary>
+    ''' The customers' receipts (their credit lines) between the dates in branch Brcod, each with
+    ''' the bills it settled (one row per col row; none when it settled nothing).
+    ''' </summary>
+    Public Function fvGetRptCOLSTA(ByVal SC As String, ByVal FromDt As String, ByVal ToDt As String, ByVal Brcod As String) As DataSet
+        Return GetDataSet(SC, "select le_vtyp, le_vn, le_sn, le_dt, ac_cod, ac_nm, ac_pl, le_rn, le_chn, le_amt, co_bno, co_bdt, co_amt " &
+            "from ledger join acmas on ac_id = le_acid left join col on co_vtyp = le_vtyp and co_vn = le_vn and co_sn = le_sn and co_bno <> 'OAC' " &
+            "where ac_untyp = 'SD' and le_tc = '2' and le_vtyp not in " & DiscountTypes & " and le_amt <> 0 and le_dt >= @f and le_dt < @t + interval '1 day' " &
+            "and (cast(@bc as text) = '' or le_bc = @bc) order by le_dt, le_vtyp, le_vn, le_sn, co_bdt",
+            "f", BookDate(FromDt), "t", BookDate(ToDt), "bc", UCase(Trim(Brcod)))
+    End Function
+
+    ''' <summary>
+    ''' The balance of account Accod (every customer when blank) in branch sBrcod from Dtf to Dtt,
+    ''' one row per change: the date, the balance from it on and the days it stood (to the next
+    ''' change or to Dtt inclusive), for the interest on it.
+    ''' </summary>
+    Public Function fvGetIntCal(ByVal sConnStr As String, ByVal Dtf As String, ByVal Dtt As String, ByVal sBrcod As String, ByVal Accod As String, ByVal Opt As String, ByVal usr As String, ByVal pwd As String) As DataSet
+        Return GetDataSet(sConnStr, "select ac_cod, ac_nm, ac_pl, dt as le_dt, debit, credit, balance, " &
+            "(coalesce(lead(dt) over (partition by ac_cod order by dt), cast(@t as timestamp) + interval '1 day')::date - dt::date) as days " &
+            "from (select ac_cod, ac_nm, ac_pl, greatest(le_dt, cast(@f as timestamp)) as dt, " &
+            "sum(case when le_dt >= @f and le_tc = '1' then le_amt else 0 end) as debit, sum(case when le_dt >= @f and le_tc = '2' then le_amt else 0 end) as credit, " &
+            "sum(sum(le_amt * le_trn)) over (partition by ac_cod order by greatest(le_dt, cast(@f as timestamp))) as balance " &
+            "from ledger join acmas on ac_id = le_acid where (cast(@cod as text) = '' and ac_untyp = 'SD' or ac_cod = @cod) " &
+            "and (cast(@bc as text) = '' or le_bc = @bc) and le_dt < @t + interval '1 day' " &
+            "group by ac_cod, ac_nm, ac_pl, greatest(le_dt, cast(@f as timestamp))) b order by ac_cod, dt",
+            "f", BookDate(Dtf), "t", BookDate(Dtt), "cod", UCase(Trim(Accod)), "bc", UCase(Trim(sBrcod)))
+    End Function
+
+    ''' <summary>The balance of account Code in each branch: opening before Dtf, debits and credits to ToDt, closing.</summary>
+    Public Function Rpt_BranchLEDBal(ByVal sConnStr As String, ByVal Code As String, ByVal Dtf As String, ByVal ToDt As String, ByVal Wusr As String, ByVal Wpwd As String) As DataSet
+        Return GetDataSet(sConnStr, "select br_cod, br_nm, coalesce(sum(case when le_dt < @f then le_amt * le_trn end), 0) as opb, " &
+            "coalesce(sum(case when le_dt >= @f and le_tc = '1' then le_amt end), 0) as debit, " &
+            "coalesce(sum(case when le_dt >= @f and le_tc = '2' then le_amt end), 0) as credit, coalesce(sum(le_amt * le_trn), 0) as balance " &
+            "from ledger join brmas on br_cod = le_bc where le_cod = @cod and le_dt < @t + interval '1 day' group by br_cod, br_nm order by br_cod",
+            "cod", UCase(Trim(Code)), "f", BookDate(Dtf), "t", BookDate(ToDt))
     End Function
 #End Region
 
