@@ -255,6 +255,23 @@ Public Class ClassRctVouFn
         End Try
     End Sub
 
+    Public Sub AddMJVCREDITVou(ByVal tblDataObj As ClassRctVou, ByVal Det As String, ByVal Srv As DBService.DBService)
+        Try
+            Dim Serializer As New XmlSerializer(GetType(ClassRctVou))
+            Dim stbuilder As New System.IO.StringWriter()
+            Serializer.Serialize(stbuilder, tblDataObj)
+            stbuilder.Close()
+            Dim blnCheck As Boolean
+            Srv.Url = m_URL
+            blnCheck = Srv.fbAddMJVCREDITVou(stbuilder.ToString, Det, m_Constring, ComputerName)
+            If blnCheck = False Then
+                MessageBox.Show("Not Saved")
+            End If
+        Catch
+            MsgBox(Err.Description)
+        End Try
+    End Sub
+
     Function Get_MJVouCREDIT(ByVal Srv As DBService.DBService) As Double
         Dim vouno As Double
         Srv.Url = m_URL
