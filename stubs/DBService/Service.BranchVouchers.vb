@@ -269,15 +269,18 @@ Partial Public Class DBService
     Private Function PdcRegister(ByVal SC As String, ByVal FromDt As String, ByVal ToDt As String, ByVal OPT As Integer, ByVal Brcod As String,
             ByVal Types As String(), ByVal PdcCol As String) As DataSet
         Dim DateCol As String = If(OPT = 1, "p.le_chdt", "p.le_dt")
-        Return GetDataSet(SC, "select p.le_id as ""LE_ID"", p.le_vtyp as ""LE_VTYP"", p.le_vn as ""LE_VN"", p.le_dt as ""LE_DT"", p.le_rn as ""LE_RN"", " &
-            "p.le_chdt as ""LE_CHDT"", p.le_cod as ""CODE"", a.ac_nm as ""PARTY"", coalesce(b.ac_cod, h.le_cod) as ""BANK_CODE"", " &
-            "coalesce(b.ac_nm, ha.ac_nm) as ""BANK"", p.le_amt as ""LE_AMT"", coalesce(p.le_flg, '') as ""LE_FLG"", coalesce(p.le_flg, '') as s_flg " &
-            "from ledger p join ledger h on h.le_vtyp = p.le_vtyp and h.le_vn = p.le_vn and h.le_sn = 0 " &
-            "left join acmas a on a.ac_id = p.le_acid left join acmas ha on ha.ac_id = h.le_acid " &
-            "left join pdcset s on s." & PdcCol & " = h.le_cod left join acmas b on b.ac_id = s.pd_bnkid " &
-            "where p.le_vtyp = any(@types) and p.le_sn > 0 and " & DateCol & " >= cast(@f as timestamp) and " & DateCol & " < cast(@t as timestamp) + interval '1 day' " &
-            "and (cast(@bc as text) = '' or p.le_bc = @bc) order by " & DateCol & ", p.le_vtyp, p.le_vn, p.le_sn",
-            "types", Types, "f", FromDt, "t", ToDt, "bc", Trim(Brcod))
+        Using Cn As NpgsqlConnection = Connect(SC)
+            Return Fill(Cn, "select p.le_id as ""LE_ID"", p.le_vtyp as ""LE_VTYP"", p.le_vn as ""LE_VN"", p.le_dt as ""LE_DT"", p.le_rn as ""LE_RN"", " &
+                "p.le_chdt as ""LE_CHDT"", p.le_cod as ""CODE"", a.ac_nm as ""PARTY"", coalesce(b.ac_cod, h.le_cod) as ""BANK_CODE"", " &
+                "coalesce(b.ac_nm, ha.ac_nm) as ""BANK"", p.le_amt as ""LE_AMT"", coalesce(p.le_flg, '') as ""LE_FLG"", coalesce(p.le_flg, '') as s_flg " &
+                "from ledger p join ledger h on h.le_vtyp = p.le_vtyp and h.le_vn = p.le_vn and h.le_sn = 0 " &
+                "left join acmas a on a.ac_id = p.le_acid left join acmas ha on ha.ac_id = h.le_acid " &
+                "left join pdcset s on s." & PdcCol & " = h.le_cod left join acmas b on b.ac_id = s.pd_bnkid " &
+                "where p.le_vtyp = any(@types) and p.le_sn > 0 and " & DateCol & " >= cast(@f as timestamp) and " & DateCol & " < cast(@t as timestamp) + interval '1 day' " &
+                "and (cast(@bc as text) = '' or p.le_bc = @bc) order by " & DateCol & ", p.le_vtyp, p.le_vn, p.le_sn",
+                "LE_ID LE_VTYP LE_VN LE_DT LE_RN LE_CHDT CODE PARTY BANK_CODE BANK LE_AMT LE_FLG s_flg",
+                New Object() {"types", Types, "f", FromDt, "t", ToDt, "bc", Trim(Brcod)})
+        End Using
     End Function
 
     Public Function fvGetRptPDCOUTREG(ByVal SC As String, ByVal FromDt As String, ByVal ToDt As String, ByVal OPT As Integer, ByVal Brcod As String) As DataSet
