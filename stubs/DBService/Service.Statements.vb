@@ -277,19 +277,37 @@ Partial Public Class DBService
 
     ''' <summary>
     ''' The month-wise profit and loss of the branches in brcod (the client's BRCOD list): per
-    ''' group (ac_gc) and account (AC_NM) its amount (CLB, debit positive) in each month (MTH), with
-    ''' Gross Profit over the sales and purchase groups and Net Profit (income less expenditure)
-    ''' per month; SLNO and GR_SN keep the groups and lines in order.
+    ''' group (ac_gc) and account (AC_NM) its amount (CLB, debit positive) in each month (MTH).
     ''' </summary>
     Public Function Rpt_MTHPNL(ByVal sConnStr As String, ByVal brcod As String, ByVal Dtf As String, ByVal ToDt As String, ByVal Wusr As String, ByVal Wpwd As String) As DataSet
-        Dim Sums As DataTable
-        Dim Trading() As String
         Using Cn As NpgsqlConnection = Connect(sConnStr)
-            Sums = StmSums(Cn, StmDate(Dtf), StmDate(ToDt), StmBranches(brcod), 0, "", "month")
-            Trading = StmTradingGroups(Cn)
+            Return StmPnlBy(StmSums(Cn, StmDate(Dtf), StmDate(ToDt), StmBranches(brcod), 0, "", "month"), StmTradingGroups(Cn), "MTH")
         End Using
+    End Function
+
+    ''' <summary>The profit and loss per branch (BRANCH) of business unit Unit (0 every unit).</summary>
+    Public Function Rpt_BranchPNL(ByVal sConnStr As String, ByVal Unit As Integer, ByVal Dtf As String, ByVal ToDt As String, ByVal Wusr As String, ByVal Wpwd As String) As DataSet
+        Using Cn As NpgsqlConnection = Connect(sConnStr)
+            Return StmPnlBy(StmSums(Cn, StmDate(Dtf), StmDate(ToDt), Nothing, Unit, "", "branch"), StmTradingGroups(Cn), "BRANCH")
+        End Using
+    End Function
+
+    ''' <summary>The profit and loss per business unit (in the BRANCH column) of unit Unit (0 every unit).</summary>
+    Public Function Rpt_BunitPNL(ByVal sConnStr As String, ByVal Unit As Integer, ByVal Dtf As String, ByVal ToDt As String, ByVal Wusr As String, ByVal Wpwd As String) As DataSet
+        Using Cn As NpgsqlConnection = Connect(sConnStr)
+            Return StmPnlBy(StmSums(Cn, StmDate(Dtf), StmDate(ToDt), Nothing, Unit, "", "unit"), StmTradingGroups(Cn), "BRANCH")
+        End Using
+    End Function
+
+    ''' <summary>
+    ''' The income and expenditure accounts of Sums per its by_key (in column Key): group (ac_gc),
+    ''' account (AC_NM) and amount of the period (CLB, debit positive), with per key the Gross
+    ''' Profit over the sales and purchase groups of the settings and the Net Profit (income less
+    ''' expenditure). SLNO (group order) and GR_SN (line order) keep the lines in order.
+    ''' </summary>
+    Private Function StmPnlBy(ByVal Sums As DataTable, ByVal Trading() As String, ByVal Key As String) As DataSet
         Dim T As New DataTable("Table")
-        For Each Nm As String In New String() {"ac_gc", "AC_NM", "MTH"}
+        For Each Nm As String In New String() {"ac_gc", "AC_NM", Key}
             T.Columns.Add(Nm, GetType(String))
         Next
         T.Columns.Add("CLB", GetType(Double))
@@ -300,17 +318,17 @@ Partial Public Class DBService
         Dim Sn As Integer = 0
         For Each R As DataRow In Sums.Rows
             If Not StmIsPnl(R) Then Continue For
-            Dim Mth As String = R("by_key").ToString()
+            Dim K As String = R("by_key").ToString()
             Dim Amt As Double = CDbl(R("dr")) - CDbl(R("cr"))
             Sn += 1
-            T.Rows.Add(R("gr_nm"), Trim(R("ac_nm").ToString()), Mth, Math.Round(Amt, 2), CInt(R("gr_sn")), Sn)
-            If Not Net.ContainsKey(Mth) Then Net(Mth) = 0 : Gross(Mth) = 0
-            Net(Mth) -= Amt
-            If Array.IndexOf(Trading, UCase(Trim(R("ac_gc").ToString()))) >= 0 Then Gross(Mth) -= Amt
+            T.Rows.Add(R("gr_nm"), Trim(R("ac_nm").ToString()), K, Math.Round(Amt, 2), CInt(R("gr_sn")), Sn)
+            If Not Net.ContainsKey(K) Then Net(K) = 0 : Gross(K) = 0
+            Net(K) -= Amt
+            If Array.IndexOf(Trading, UCase(Trim(R("ac_gc").ToString()))) >= 0 Then Gross(K) -= Amt
         Next
-        For Each Mth As String In Net.Keys
-            T.Rows.Add("Gross Profit", "Gross Profit", Mth, Math.Round(Gross(Mth), 2), 9998, 9998)
-            T.Rows.Add("Net Profit", "Net Profit", Mth, Math.Round(Net(Mth), 2), 9999, 9999)
+        For Each K As String In Net.Keys
+            T.Rows.Add("Gross Profit", "Gross Profit", K, Math.Round(Gross(K), 2), 9998, 9998)
+            T.Rows.Add("Net Profit", "Net Profit", K, Math.Round(Net(K), 2), 9999, 9999)
         Next
         Dim Ds As New DataSet
         Ds.Tables.Add(T)
@@ -340,6 +358,157 @@ Partial Public Class DBService
             "sum(case when l.le_trn < 0 then l.le_amt else 0 end) as ""Income"", sum(case when l.le_trn > 0 then l.le_amt else 0 end) as ""Expense"" " &
             ProfitCentreLines & "group by 1 order by 1",
             "f", StmDate(Dtfr), "t", StmDate(Dtto).AddDays(1), "bc", UCase(Trim(Brcod)))
+    End Function
+#End Region
+
+#Region "Cash flow and fund flow"
+    ' The cash and bank accounts: those under the settings' cash and bank groups (sy_ca, sy_ba)
+    ' and their sub-groups.
+    Private Const CashAccounts As String = "with recursive cg as (select gr_cod from groupmas where gr_cod in " &
+        "(select sy_ca from sysc union select sy_ba from sysc) union select c.gr_cod from groupmas c join cg on c.gr_und = cg.gr_cod), " &
+        "cash as (select ac_id from acmas where ac_gc in (select gr_cod from cg)) "
+
+    ' The lines of the other accounts of the vouchers that moved cash or bank between the dates in
+    ' the branch (@bc "" every branch), with the cash that each brought in (flow: a credit to the
+    ' other account is cash in).
+    Private Const CashFlowLines As String = CashAccounts &
+        ", v as (select distinct le_vtyp, le_vn from ledger where le_acid in (select ac_id from cash) and le_dt >= @f and le_dt < @t " &
+        "and (@bc = '' or le_bc = @bc)) " &
+        "select l.le_dt, l.le_vtyp, l.le_vn, l.le_sn, a.ac_cod, a.ac_nm, a.ac_gc, coalesce(g.gr_nm, a.ac_gc) as gr_nm, coalesce(g.gr_sn, 0) as gr_sn, " &
+        "-(l.le_amt * l.le_trn) as flow from ledger l join v on v.le_vtyp = l.le_vtyp and v.le_vn = l.le_vn " &
+        "join acmas a on a.ac_id = l.le_acid left join groupmas g on g.gr_cod = a.ac_gc " &
+        "where l.le_acid not in (select ac_id from cash) "
+
+    ''' <summary>The cash and bank balance before FromDt (Opening Balance, inflow) and to ToDt (Closing Balance, outflow).</summary>
+    Public Function FvGetCASHFLOWSUM(ByVal sConnStr As String, ByVal FromDt As String, ByVal ToDt As String, ByVal Brcod As String, ByVal WsName As String, ByVal WsPwd As String) As DataSet
+        Return GetDataSet(sConnStr, CashAccounts & "select '' as grcod, 'Opening Balance' as grnm, " &
+            "coalesce(sum(case when le_dt < @f then le_amt * le_trn else 0 end), 0) as inflow, 0.0 as outflow from ledger " &
+            "where le_acid in (select ac_id from cash) and (@bc = '' or le_bc = @bc) " &
+            "union all select '', 'Closing Balance', 0.0, coalesce(sum(le_amt * le_trn), 0) from ledger " &
+            "where le_acid in (select ac_id from cash) and le_dt < @t and (@bc = '' or le_bc = @bc)",
+            "f", StmDate(FromDt), "t", StmDate(ToDt).AddDays(1), "bc", UCase(Trim(Brcod)))
+    End Function
+
+    ''' <summary>The cash that came in (inflow) and went out (outflow) between the dates, per group of the other accounts.</summary>
+    Public Function FvGetCASHFLOWGROUP(ByVal sConnStr As String, ByVal FromDt As String, ByVal ToDt As String, ByVal Brcod As String, ByVal WsName As String, ByVal WsPwd As String) As DataSet
+        Return GetDataSet(sConnStr, "select ac_gc as grcod, gr_nm as grnm, sum(case when flow > 0 then flow else 0 end) as inflow, " &
+            "sum(case when flow < 0 then -flow else 0 end) as outflow from (" & CashFlowLines & ") x group by ac_gc, gr_nm, gr_sn order by gr_sn, ac_gc",
+            "f", StmDate(FromDt), "t", StmDate(ToDt).AddDays(1), "bc", UCase(Trim(Brcod)))
+    End Function
+
+    ''' <summary>The cash flow of group gRCod per account.</summary>
+    Public Function FvGetCASHFLOWSCH(ByVal sConnStr As String, ByVal FromDt As String, ByVal ToDt As String, ByVal Brcod As String, ByVal gRCod As String, ByVal WsName As String, ByVal WsPwd As String) As DataSet
+        Return GetDataSet(sConnStr, "select ac_cod as accod, ac_nm as acnm, sum(case when flow > 0 then flow else 0 end) as inflow, " &
+            "sum(case when flow < 0 then -flow else 0 end) as outflow from (" & CashFlowLines & ") x where ac_gc = @gr group by ac_cod, ac_nm order by ac_cod",
+            "f", StmDate(FromDt), "t", StmDate(ToDt).AddDays(1), "bc", UCase(Trim(Brcod)), "gr", UCase(Trim(gRCod)))
+    End Function
+
+    ''' <summary>The cash flow of account LECod line by line, with its voucher (s_vtyp, s_vou).</summary>
+    Public Function FvGetCASHFLOWLED(ByVal sConnStr As String, ByVal FromDt As String, ByVal ToDt As String, ByVal Brcod As String, ByVal LECod As String, ByVal WsName As String, ByVal WsPwd As String) As DataSet
+        Return GetDataSet(sConnStr, "select to_char(le_dt, 'DD/MM/YYYY') as ""Date"", le_vtyp || ' ' || le_vn as ""VouNo"", " &
+            "case when flow > 0 then flow else 0 end as ""Inflow"", case when flow < 0 then -flow else 0 end as ""Outflow"", " &
+            "le_vtyp as s_vtyp, le_vn as s_vou from (" & CashFlowLines & ") x where ac_cod = @cod order by le_dt, le_vtyp, le_vn, le_sn",
+            "f", StmDate(FromDt), "t", StmDate(ToDt).AddDays(1), "bc", UCase(Trim(Brcod)), "cod", UCase(Trim(LECod)))
+    End Function
+
+    ''' <summary>
+    ''' The balance sheet accounts between the dates, per key (group or account): balance before
+    ''' FromDt (opb), to ToDt (clb), and the change as a source of funds (a debit balance that fell
+    ''' or a credit one that grew) or an application.
+    ''' </summary>
+    Private Function StmFundFlow(ByVal sConnStr As String, ByVal FromDt As String, ByVal ToDt As String, ByVal Brcod As String, ByVal Grcod As String) As DataSet
+        Dim Sums As DataTable
+        Using Cn As NpgsqlConnection = Connect(sConnStr)
+            Sums = StmSums(Cn, StmDate(FromDt), StmDate(ToDt), StmBranches(Brcod), 0, Grcod, "")
+        End Using
+        Dim T As New DataTable("Table")
+        For Each Nm As String In New String() {"grcod", "grnm", "accod", "acnm"}
+            T.Columns.Add(Nm, GetType(String))
+        Next
+        For Each Nm As String In New String() {"opb", "clb", "source", "application"}
+            T.Columns.Add(Nm, GetType(Double))
+        Next
+        For Each R As DataRow In Sums.Rows
+            If StmIsPnl(R) Then Continue For
+            Dim Chg As Double = CDbl(R("dr")) - CDbl(R("cr"))
+            T.Rows.Add(R("ac_gc"), R("gr_nm"), R("ac_cod"), Trim(R("ac_nm").ToString()), Math.Round(CDbl(R("opb")), 2), Math.Round(StmBalance(R), 2),
+                Math.Round(If(Chg < 0, -Chg, 0), 2), Math.Round(If(Chg > 0, Chg, 0), 2))
+        Next
+        Dim Ds As New DataSet
+        Ds.Tables.Add(T)
+        Return Ds
+    End Function
+
+    ''' <summary>The fund flow per balance sheet group (grcod, grnm, opb, clb, source, application).</summary>
+    Public Function FvGetFUNDFLOWGRP(ByVal sConnStr As String, ByVal FromDt As String, ByVal ToDt As String, ByVal Brcod As String, ByVal WsName As String, ByVal WsPwd As String) As DataSet
+        Dim Acs As DataTable = StmFundFlow(sConnStr, FromDt, ToDt, Brcod, "").Tables(0)
+        Dim T As DataTable = Acs.Clone()
+        T.Columns.Remove("accod")
+        T.Columns.Remove("acnm")
+        For Each R As DataRow In Acs.Rows
+            Dim Found() As DataRow = T.Select("grcod = '" & R("grcod").ToString().Replace("'", "''") & "'")
+            If Found.Length = 0 Then
+                T.Rows.Add(R("grcod"), R("grnm"), 0, 0, 0, 0)
+                Found = T.Select("grcod = '" & R("grcod").ToString().Replace("'", "''") & "'")
+            End If
+            For Each Nm As String In New String() {"opb", "clb"}
+                Found(0)(Nm) = CDbl(Found(0)(Nm)) + CDbl(R(Nm))
+            Next
+        Next
+        For Each R As DataRow In T.Rows
+            Dim Chg As Double = CDbl(R("clb")) - CDbl(R("opb"))
+            R("source") = Math.Round(If(Chg < 0, -Chg, 0), 2)
+            R("application") = Math.Round(If(Chg > 0, Chg, 0), 2)
+        Next
+        Dim Ds As New DataSet
+        Ds.Tables.Add(T)
+        Return Ds
+    End Function
+
+    ''' <summary>The fund flow of group Grcod and its sub-groups per account.</summary>
+    Public Function FvGetFUNDFLOWSCH(ByVal sConnStr As String, ByVal FromDt As String, ByVal ToDt As String, ByVal Brcod As String, ByVal Grcod As String, ByVal WsName As String, ByVal WsPwd As String) As DataSet
+        Return StmFundFlow(sConnStr, FromDt, ToDt, Brcod, If(Trim(Grcod) = "", "-", Grcod))
+    End Function
+
+    ''' <summary>
+    ''' The result of the period's income and expenditure: Net Profit as a source of funds or Net
+    ''' Loss as an application (grcod "", grnm, opb 0, clb the result, source, application).
+    ''' </summary>
+    Public Function FvGetFUNDFLOWSUM(ByVal sConnStr As String, ByVal FromDt As String, ByVal ToDt As String, ByVal Brcod As String, ByVal WsName As String, ByVal WsPwd As String) As DataSet
+        Dim Sums As DataTable
+        Using Cn As NpgsqlConnection = Connect(sConnStr)
+            Sums = StmSums(Cn, StmDate(FromDt), StmDate(ToDt), StmBranches(Brcod), 0, "", "")
+        End Using
+        Dim Net As Double = 0
+        For Each R As DataRow In Sums.Rows
+            If StmIsPnl(R) Then Net += CDbl(R("dr")) - CDbl(R("cr"))
+        Next
+        Dim T As New DataTable("Table")
+        T.Columns.Add("grcod", GetType(String))
+        T.Columns.Add("grnm", GetType(String))
+        For Each Nm As String In New String() {"opb", "clb", "source", "application"}
+            T.Columns.Add(Nm, GetType(Double))
+        Next
+        T.Rows.Add("", If(Net <= 0, "Net Profit", "Net Loss"), 0, Math.Round(-Net, 2), Math.Round(If(Net < 0, -Net, 0), 2), Math.Round(If(Net > 0, Net, 0), 2))
+        Dim Ds As New DataSet
+        Ds.Tables.Add(T)
+        Return Ds
+    End Function
+#End Region
+
+#Region "Dash board"
+    ''' <summary>
+    ''' The income, expenditure and profit of the branch (Brcod "" every branch) per month between
+    ''' the dates: MTH (yyyy/MM), TYP (Income, Expenditure, Profit) and AMT.
+    ''' </summary>
+    Public Function GetINCOMEEXPPROFIT(ByVal sConnStr As String, ByVal FromDt As String, ByVal ToDt As String, ByVal Brcod As String) As DataSet
+        Return GetDataSet(sConnStr, "with m as (select to_char(l.le_dt, 'YYYY/MM') as m_mth, " &
+            "sum(case when g.gr_typ = 2 then -l.le_amt * l.le_trn else 0 end) as inc, sum(case when g.gr_typ = 3 then l.le_amt * l.le_trn else 0 end) as exp " &
+            "from ledger l join acmas a on a.ac_id = l.le_acid join groupmas g on g.gr_cod = a.ac_gc " &
+            "where g.gr_typ in (2, 3) and l.le_dt >= @f and l.le_dt < @t and (@bc = '' or l.le_bc = @bc) group by 1) " &
+            "select m_mth as ""MTH"", 'Income' as ""TYP"", inc as ""AMT"", 1 as sn from m union all select m_mth, 'Expenditure', exp, 2 from m " &
+            "union all select m_mth, 'Profit', inc - exp, 3 from m order by 1, 4",
+            "f", StmDate(FromDt), "t", StmDate(ToDt).AddDays(1), "bc", UCase(Trim(Brcod)))
     End Function
 #End Region
 
