@@ -13,6 +13,8 @@ Public NotInheritable Class Ui
     Private Shared Marshal As Control
     Private Shared Started As Boolean
     Public Shared ReadOnly Messages As New List(Of String)
+    ''' <summary>When set, a modal window of the program is closed as soon as it shows.</summary>
+    Public Shared CloseModalForms As Boolean
 
     Private Shared Sub EnsureThread()
         If Marshal IsNot Nothing Then Return
@@ -39,6 +41,9 @@ Public NotInheritable Class Ui
                 SyncLock Messages
                     Messages.Add(CStr(fi?.GetValue(f)))
                 End SyncLock
+                f.Close()
+                Exit For
+            ElseIf CloseModalForms AndAlso f.Modal Then
                 f.Close()
                 Exit For
             End If

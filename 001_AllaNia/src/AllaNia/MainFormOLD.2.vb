@@ -50,5 +50,15 @@ Partial Public Class MainFormOLD
     ''' Double-clicks on a child window or on a menu are handled by those controls and do not get
     ''' here.
     ''' </summary>
+    Private Sub ArrangeIconsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ArrangeIconsToolStripMenuItem.Click
+        ' This entry and a double-click on the main window both call Patch.Show(), so any change
+        ' to how the update window opens should be made in both places.
+        Patch.Show()
+    End Sub
+
+    Private Sub Mainform_DoubleClick(sender As Object, e As EventArgs) Handles Me.DoubleClick
+        Patch.Show()
+    End Sub
+
 End Class
 End Namespace

@@ -173,11 +173,6 @@ Partial Public Class MainFormOLD
 
 
 
-    Private Sub Product_Info_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Product_Info.Click
-        Dim M As New Pquery
-        M.MdiParent = Me
-        M.Show()
-    End Sub
 
 
     Private Sub Delivery_Entry_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Delivery_Entry.Click
@@ -185,5 +180,40 @@ Partial Public Class MainFormOLD
         M.MdiParent = Me
         M.Show()
     End Sub
+    Private Sub ComboPackEntryToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboPackEntryToolStripMenuItem.Click
+        Dim M As New CombopackNew
+        M.MdiParent = Me
+        M.Show()
+    End Sub
+
+    ''' <summary>
+    ''' Delivery_Master and Delivery_Entry open separate forms, DispatchMaster and DispatchUpdater,
+    ''' one new instance per click.
+    ''' </summary>
+    Private Sub Delivery_Master_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Delivery_Master.Click
+        Dim M As New DispatchMaster
+        M.MdiParent = Me
+        M.Show()
+    End Sub
+
+
+
+
+
+
+    Private Sub SalesReturnToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalesReturnToolStripMenuItem.Click
+        Dim M As New CreditNote
+        M.MdiParent = Me
+        M.Show()
+    End Sub
+
+
+    Private Sub Quotation_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Quotation.Click
+        Dim M As New QUOTE
+        M.MdiParent = Me
+        M.Show()
+    End Sub
+
+
 End Class
 End Namespace

@@ -182,5 +182,121 @@ Partial Public Class MainFormOLD
     Private Sub Fund_Flow_Click(sender As Object, e As EventArgs) Handles Fund_Flow.Click
     End Sub
 
+    Private Sub Location_Master_Click(sender As Object, e As EventArgs) Handles Location_Master.Click
+        Dim newloc As New Location
+        newloc.MdiParent = Me
+        newloc.Show()
+    End Sub
+
+    Private Sub Ledger_Outstanding_Click(sender As Object, e As EventArgs) Handles Ledger_Outstanding.Click
+        ' Ledger outstanding and age-wise outstanding open separate forms, SDOUTNew and AgeOutNew,
+        ' and share no state through this window.
+        Dim new_ledg_outst As New SDOUTNew()
+        new_ledg_outst.MdiParent = Me
+        new_ledg_outst.Show()
+    End Sub
+
+    Private Sub Rate_Contract_Click(sender As Object, e As EventArgs) Handles Rate_Contract.Click
+        Dim new_contfrm As New RTCont()
+        new_contfrm.MdiParent = Me
+        new_contfrm.Show()
+    End Sub
+
+    Private Sub DashBoardToolStripMenuItem_Click(sender As Object, e As EventArgs)
+        Dim new_dash_frm As New DashBoardFrm()
+        new_dash_frm.MdiParent = Me
+        new_dash_frm.Show()
+    End Sub
+
+    Private Sub SupplierMasterToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SupplierMasterToolStripMenuItem.Click
+        Dim new_sup_mas_frm As New Supmas()
+        new_sup_mas_frm.MdiParent = Me
+        new_sup_mas_frm.Show()
+    End Sub
+
+    Private Sub CustomerMasterToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CustomerMasterToolStripMenuItem.Click
+        Dim new_cus_mas_frm As New Cusmas()
+        new_cus_mas_frm.MdiParent = Me
+        new_cus_mas_frm.Show()
+    End Sub
+
+    ''' <summary>
+    ''' The Passbook field and the Passbook form share a name. The field is the menu item that
+    ''' raises this event, and the instance built inside is a separate window.
+    ''' </summary>
+    Private Sub Passbook_Click(sender As Object, e As EventArgs) Handles Passbook.Click
+        Dim n As New Passbook()
+        n.MdiParent = Me
+        n.Show()
+    End Sub
+
+    ''' <summary>
+    ''' This opens DashBoardFrm, the same form DashBoardToolStripMenuItem_Click builds. The two
+    ''' differ only in which menu item triggers them.
+    ''' </summary>
+    Private Sub IncomeExpenditureProfitToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles IncomeExpenditureProfitToolStripMenuItem.Click
+        Dim n As New DashBoardFrm()
+        n.MdiParent = Me
+        n.Show()
+    End Sub
+
+    Private Sub ComboList_Click(sender As Object, e As EventArgs) Handles ComboList.Click
+        Dim n As New Combolist()
+        n.MdiParent = Me
+        n.Show()
+    End Sub
+
+    Private Sub SubList_Click(sender As Object, e As EventArgs) Handles SubList.Click
+        Dim n As New Sublist()
+        n.MdiParent = Me
+        n.Show()
+    End Sub
+
+    ''' <summary>
+    ''' This is the handler for Item_List. The Click1 suffix only keeps its name distinct from the
+    ''' Master_List handler above.
+    ''' </summary>
+    Private Sub Item_List_Click1(sender As Object, e As EventArgs) Handles Item_List.Click
+        Dim n As New ProductlistNew()
+        n.MdiParent = Me
+        n.Show()
+    End Sub
+
+    Private Sub Company_List_Click(sender As Object, e As EventArgs) Handles Company_List.Click
+        Dim n As New ComGrpSgrplist()
+        n.MdiParent = Me
+        n.Show()
+    End Sub
+
+
+    Private Sub IssueForRentToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles IssueForRentToolStripMenuItem.Click
+        Dim Rentissfrm As New RentIssue
+        Rentissfrm.MdiParent = Me
+        Rentissfrm.Show()
+    End Sub
+
+    Private Sub RentalReturnToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RentalReturnToolStripMenuItem.Click
+        Dim Rentretfrm As New RentReturn
+        Rentretfrm.MdiParent = Me
+        Rentretfrm.Show()
+    End Sub
+
+
+    Private Sub DctoInv_Click(sender As Object, e As EventArgs) Handles DctoInv.Click
+        Dim n As New DCtoInv()
+        n.MdiParent = Me
+        ' This runs before Show, so the first entry of CmbBtyp is already selected when the form
+        ' loads. Setting SelectedIndex to 0 throws ArgumentOutOfRangeException if the combo has no
+        ' items yet. It also raises SelectedIndexChanged before the form's Load event.
+        n.CmbBtyp.SelectedIndex = 0
+        n.Show()
+    End Sub
+
+    Private Sub BillEdit_Click(sender As Object, e As EventArgs) Handles BillEdit.Click
+        Dim n As New BillEdit()
+        n.MdiParent = Me
+        n.Show()
+    End Sub
+
 End Class
 End Namespace

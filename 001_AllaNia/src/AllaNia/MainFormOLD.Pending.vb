@@ -452,27 +452,9 @@ Partial Public Class MainFormOLD
         M.Show()
     End Sub
 
-    ' from MainFormOLD.4.vb: CombopackNew
-    Private Sub ComboPackEntryToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboPackEntryToolStripMenuItem.Click
-        Dim M As New CombopackNew
-        M.MdiParent = Me
-        M.Show()
-    End Sub
-
     ' from MainFormOLD.4.vb: SalRegDet
     Private Sub BillWiseSalesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BillWiseSalesToolStripMenuItem.Click
         Dim M As New SalRegDet
-        M.MdiParent = Me
-        M.Show()
-    End Sub
-
-    ' from MainFormOLD.4.vb: DispatchMaster
-    ''' <summary>
-    ''' Delivery_Master and Delivery_Entry open separate forms, DispatchMaster and DispatchUpdater,
-    ''' one new instance per click.
-    ''' </summary>
-    Private Sub Delivery_Master_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Delivery_Master.Click
-        Dim M As New DispatchMaster
         M.MdiParent = Me
         M.Show()
     End Sub
@@ -512,13 +494,6 @@ Partial Public Class MainFormOLD
         Newtranregfrm.Show()
     End Sub
 
-    ' from MainFormOLD.5.vb: Location
-    Private Sub Location_Master_Click(sender As Object, e As EventArgs) Handles Location_Master.Click
-        Dim newloc As New Location
-        newloc.MdiParent = Me
-        newloc.Show()
-    End Sub
-
     ' from MainFormOLD.5.vb: Locissue
     Private Sub Location_Issue_Click(sender As Object, e As EventArgs) Handles Location_Issue.Click
         Dim newiss As New Locissue
@@ -540,27 +515,11 @@ Partial Public Class MainFormOLD
         New_Month_Wise_Sales.Show()
     End Sub
 
-    ' from MainFormOLD.5.vb: SDOUTNew
-    Private Sub Ledger_Outstanding_Click(sender As Object, e As EventArgs) Handles Ledger_Outstanding.Click
-        ' Ledger outstanding and age-wise outstanding open separate forms, SDOUTNew and AgeOutNew,
-        ' and share no state through this window.
-        Dim new_ledg_outst As New SDOUTNew()
-        new_ledg_outst.MdiParent = Me
-        new_ledg_outst.Show()
-    End Sub
-
     ' from MainFormOLD.5.vb: JobStockStatement
     Private Sub JobToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles JobToolStripMenuItem.Click
         Dim job As New JobStockStatement
         job.MdiParent = Me
         job.Show()
-    End Sub
-
-    ' from MainFormOLD.5.vb: RTCont
-    Private Sub Rate_Contract_Click(sender As Object, e As EventArgs) Handles Rate_Contract.Click
-        Dim new_contfrm As New RTCont()
-        new_contfrm.MdiParent = Me
-        new_contfrm.Show()
     End Sub
 
     ' from MainFormOLD.5.vb: PDCSetting
@@ -601,49 +560,6 @@ Partial Public Class MainFormOLD
         new_gp_cus_frm.Show()
     End Sub
 
-    ' from MainFormOLD.5.vb: DashBoardFrm
-    Private Sub DashBoardToolStripMenuItem_Click(sender As Object, e As EventArgs)
-        Dim new_dash_frm As New DashBoardFrm()
-        new_dash_frm.MdiParent = Me
-        new_dash_frm.Show()
-    End Sub
-
-    ' from MainFormOLD.5.vb: Supmas
-    Private Sub SupplierMasterToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SupplierMasterToolStripMenuItem.Click
-        Dim new_sup_mas_frm As New Supmas()
-        new_sup_mas_frm.MdiParent = Me
-        new_sup_mas_frm.Show()
-    End Sub
-
-    ' from MainFormOLD.5.vb: Cusmas
-    Private Sub CustomerMasterToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CustomerMasterToolStripMenuItem.Click
-        Dim new_cus_mas_frm As New Cusmas()
-        new_cus_mas_frm.MdiParent = Me
-        new_cus_mas_frm.Show()
-    End Sub
-
-    ' from MainFormOLD.5.vb: Passbook
-    ''' <summary>
-    ''' The Passbook field and the Passbook form share a name. The field is the menu item that
-    ''' raises this event, and the instance built inside is a separate window.
-    ''' </summary>
-    Private Sub Passbook_Click(sender As Object, e As EventArgs) Handles Passbook.Click
-        Dim n As New Passbook()
-        n.MdiParent = Me
-        n.Show()
-    End Sub
-
-    ' from MainFormOLD.5.vb: DashBoardFrm
-    ''' <summary>
-    ''' This opens DashBoardFrm, the same form DashBoardToolStripMenuItem_Click builds. The two
-    ''' differ only in which menu item triggers them.
-    ''' </summary>
-    Private Sub IncomeExpenditureProfitToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles IncomeExpenditureProfitToolStripMenuItem.Click
-        Dim n As New DashBoardFrm()
-        n.MdiParent = Me
-        n.Show()
-    End Sub
-
     ' from MainFormOLD.5.vb: BranchwiseStock
     ''' <summary>
     ''' Branch-wise stock and the stock ledger open independently. No data is passed from the menu,
@@ -662,13 +578,6 @@ Partial Public Class MainFormOLD
         n.Show()
     End Sub
 
-    ' from MainFormOLD.5.vb: Combolist
-    Private Sub ComboList_Click(sender As Object, e As EventArgs) Handles ComboList.Click
-        Dim n As New Combolist()
-        n.MdiParent = Me
-        n.Show()
-    End Sub
-
     ' from MainFormOLD.5.vb: ComboLedger
     Private Sub Comboledger_Click(sender As Object, e As EventArgs) Handles Comboledger.Click
         Dim n As New ComboLedger()
@@ -679,13 +588,6 @@ Partial Public Class MainFormOLD
     ' from MainFormOLD.5.vb: QuoteStatus
     Private Sub QuotStatus_Click(sender As Object, e As EventArgs) Handles QuotStatus.Click
         Dim n As New QuoteStatus()
-        n.MdiParent = Me
-        n.Show()
-    End Sub
-
-    ' from MainFormOLD.5.vb: Sublist
-    Private Sub SubList_Click(sender As Object, e As EventArgs) Handles SubList.Click
-        Dim n As New Sublist()
         n.MdiParent = Me
         n.Show()
     End Sub
@@ -750,34 +652,11 @@ Partial Public Class MainFormOLD
         n.Show()
     End Sub
 
-    ' from MainFormOLD.5.vb: ProductlistNew
-    ''' <summary>
-    ''' This is the handler for Item_List. The Click1 suffix only keeps its name distinct from the
-    ''' Master_List handler above.
-    ''' </summary>
-    Private Sub Item_List_Click1(sender As Object, e As EventArgs) Handles Item_List.Click
-        Dim n As New ProductlistNew()
-        n.MdiParent = Me
-        n.Show()
-    End Sub
-
-    ' from MainFormOLD.5.vb: ComGrpSgrplist
-    Private Sub Company_List_Click(sender As Object, e As EventArgs) Handles Company_List.Click
-        Dim n As New ComGrpSgrplist()
-        n.MdiParent = Me
-        n.Show()
-    End Sub
-
-    ' from MainFormOLD.2.vb: Patch
-    Private Sub ArrangeIconsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ArrangeIconsToolStripMenuItem.Click
-        ' This entry and a double-click on the main window both call Patch.Show(), so any change
-        ' to how the update window opens should be made in both places.
-        Patch.Show()
-    End Sub
-
-    ' from MainFormOLD.2.vb: Patch
-    Private Sub Mainform_DoubleClick(sender As Object, e As EventArgs) Handles Me.DoubleClick
-        Patch.Show()
+    ' from MainFormOLD.4.vb: Pquery
+    Private Sub Product_Info_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Product_Info.Click
+        Dim M As New Pquery
+        M.MdiParent = Me
+        M.Show()
     End Sub
 
     ' from MainFormOLD.4.vb: UnAdjPay
@@ -815,13 +694,6 @@ Partial Public Class MainFormOLD
         M.Show()
     End Sub
 
-    ' from MainFormOLD.4.vb: CreditNote
-    Private Sub SalesReturnToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalesReturnToolStripMenuItem.Click
-        Dim M As New CreditNote
-        M.MdiParent = Me
-        M.Show()
-    End Sub
-
     ' from MainFormOLD.4.vb: Indent
     Private Sub ReorderingToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReorderingToolStripMenuItem.Click
         Dim M As New Indent
@@ -829,13 +701,6 @@ Partial Public Class MainFormOLD
         ' member of the same name that Indent declares with Shadows is bypassed.
         DirectCast(M, System.Windows.Forms.Form).MdiParent = Me
         DirectCast(M, System.Windows.Forms.Control).Show()
-    End Sub
-
-    ' from MainFormOLD.4.vb: QUOTE
-    Private Sub Quotation_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Quotation.Click
-        Dim M As New QUOTE
-        M.MdiParent = Me
-        M.Show()
     End Sub
 
     ' from MainFormOLD.4.vb: LPONEW
@@ -855,43 +720,11 @@ Partial Public Class MainFormOLD
         New_Agewise_outstanding.Show()
     End Sub
 
-    ' from MainFormOLD.5.vb: RentIssue
-    Private Sub IssueForRentToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles IssueForRentToolStripMenuItem.Click
-        Dim Rentissfrm As New RentIssue
-        Rentissfrm.MdiParent = Me
-        Rentissfrm.Show()
-    End Sub
-
-    ' from MainFormOLD.5.vb: RentReturn
-    Private Sub RentalReturnToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RentalReturnToolStripMenuItem.Click
-        Dim Rentretfrm As New RentReturn
-        Rentretfrm.MdiParent = Me
-        Rentretfrm.Show()
-    End Sub
-
     ' from MainFormOLD.5.vb: PDCOutreg
     Private Sub PDCOutRegisterToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PDC_Out_Register.Click
         Dim new_pdc_out_reg_frm As New PDCOutreg()
         new_pdc_out_reg_frm.MdiParent = Me
         new_pdc_out_reg_frm.Show()
-    End Sub
-
-    ' from MainFormOLD.5.vb: DCtoInv
-    Private Sub DctoInv_Click(sender As Object, e As EventArgs) Handles DctoInv.Click
-        Dim n As New DCtoInv()
-        n.MdiParent = Me
-        ' This runs before Show, so the first entry of CmbBtyp is already selected when the form
-        ' loads. Setting SelectedIndex to 0 throws ArgumentOutOfRangeException if the combo has no
-        ' items yet. It also raises SelectedIndexChanged before the form's Load event.
-        n.CmbBtyp.SelectedIndex = 0
-        n.Show()
-    End Sub
-
-    ' from MainFormOLD.5.vb: BillEdit
-    Private Sub BillEdit_Click(sender As Object, e As EventArgs) Handles BillEdit.Click
-        Dim n As New BillEdit()
-        n.MdiParent = Me
-        n.Show()
     End Sub
 
 End Class

@@ -303,6 +303,29 @@ Partial Public Class Mainform
     End Sub
 
 
+    Private Sub SaveToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Profit_Centre.Click
+        Dim Lobj As New ProfitCentre
+        Lobj.MdiParent = Me
+        Lobj.Show()
+    End Sub
+
+    Private Sub PrintSetupToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Currency_Master.Click
+
+
+        Dim Lobj As New CurrencyMas
+        Lobj.MdiParent = Me
+        Lobj.Show()
+
+    End Sub
+
+    Private Sub PrintPreviewToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Narration_Master.Click
+
+        Dim Lobj As New NarrationMaster
+        Lobj.MdiParent = Me
+        Lobj.Show()
+    End Sub
+
+
 End Class
 
 End Namespace

@@ -394,15 +394,234 @@ Partial Public Class Mainform
 
 
 
-    Private Sub ProductInfoToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProductInfoToolStripMenuItem.Click
-        ' The product info menu opens Pquery.
-        Dim form As New Pquery
+
+
+    ''' <summary>
+    ''' Runs for Aclist clicks. After New, Aclist names the form type and not the menu field of the
+    ''' same name, so renaming either one needs care.
+    ''' </summary>
+    Private Sub SalesReports_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Aclist.Click
+        Dim frm As New Aclist
+        ' Setting MdiParent before Show places the child inside this window. That requires
+        ' Mainform to be an MDI container, otherwise the assignment throws ArgumentException.
+        frm.MdiParent = Me
+        frm.Show()
+    End Sub
+
+    Private Sub ExpiryUpdationToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Closing_Stoc_Entry.Click
+        ' Runs for Closing_Stoc_Entry clicks through its Handles clause. When isOpened reports the
+        ' form as open, the empty branch leaves that window as it is and creates no second one.
+        If isOpened(ClosingVoucher) Then
+
+        Else
+            Dim form As New ClosingVoucher
+            form.MdiParent = Me
+            form.Show()
+        End If
+    End Sub
+
+    Private Sub Re_Ordering_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cheque_clearing_entry.Click
+        ' Runs for Cheque_clearing_entry clicks. An already open ChequeReal window is left as it
+        ' is, and a new one is created only otherwise.
+        If isOpened(ChequeReal) Then
+
+        Else
+            Dim form As New ChequeReal
+            form.MdiParent = Me
+            form.Show()
+        End If
+    End Sub
+
+    Private Sub Trialbalance_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Trialbalance.Click
+        Dim form As New TBNew
+
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    Private Sub Pnl_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Pnl.Click
+        Dim form As New PNLNew
+
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    Private Sub Balancesheet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Balancesheet.Click
+        Dim form As New BsheetNew
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    Private Sub LedgerOutstandingToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LedgerOutstandingToolStripMenuItem.Click
+        Dim form As New SDOUTNew
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    Private Sub BankPassBookToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BankPassBookToolStripMenuItem.Click
+        Dim form As New Passbook
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    Private Sub BankReconciliationReportToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BankReconciliationReportToolStripMenuItem.Click
+        Dim form As New BRSNew
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    Private Sub CashFlowToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CashFlowToolStripMenuItem.Click
+        Dim form As New CashFlowNew
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    Private Sub FundFlowToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FundFlowToolStripMenuItem.Click
+        Dim form As New Fundflow
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    Private Sub SalesmanMasterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalesmanMasterToolStripMenuItem.Click
+        Dim form As New SalesManMaster
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    Private Sub GroupMasterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GroupMasterToolStripMenuItem.Click
+        Dim form As New ProductGroupMaster
         form.MdiParent = Me
         form.Show()
 
-
     End Sub
 
+    Private Sub SubGroupMasterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SubGroupMasterToolStripMenuItem.Click
+        Dim form As New ProductGroupSubMaster
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    Private Sub CompanyMasterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CompanyMasterToolStripMenuItem.Click
+        Dim form As New CompanyMaster
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    Private Sub CustomerMasterToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CustomerMasterToolStripMenuItem.Click
+        Dim form As New Cusmas
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    Private Sub SupplierMasterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SupplierMasterToolStripMenuItem.Click
+        Dim form As New Supmas
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    Private Sub ItemListToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ItemListToolStripMenuItem.Click
+        Dim form As New ProductlistNew
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    Private Sub CompanyGroupSubGroupListToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CompanyGroupSubGroupListToolStripMenuItem.Click
+        Dim form As New ComGrpSgrplist
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    Private Sub ComboListToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboListToolStripMenuItem.Click
+        Dim form As New Combolist
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    Private Sub SubstituteListToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SubstituteListToolStripMenuItem.Click
+        Dim form As New Sublist
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    Private Sub DeliveryMasterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeliveryMasterToolStripMenuItem.Click
+        ' Delivery master is handled by DispatchMaster.
+        Dim frm As New DispatchMaster
+        frm.MdiParent = Me
+        frm.Show()
+    End Sub
+
+    Private Sub LocationMasterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LocationMasterToolStripMenuItem.Click
+        Dim form As New Location
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    Private Sub MOHBarcodeToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BranchwiseJvmcr.Click
+        ' Runs for BranchwiseJvmcr clicks, guarded by isOpened like the other branchwise vouchers.
+        If IsOpened(BRJVMCRXgrid) Then
+
+        Else
+            Dim barcode_printing As BRJVMCRXgrid
+            barcode_printing = New BRJVMCRXgrid
+            barcode_printing.MdiParent = Me
+            barcode_printing.Show()
+        End If
+    End Sub
+
+
+
+
+
+
+
+
+
+
+
+
+
+
+
+
+
+
+
+
+    Private Sub DCToInvoiceToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DCToInvoiceToolStripMenuItem.Click
+        ' Opens DCtoInv, one new window per click.
+        Dim form As New DCtoInv
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+
+    Private Sub SalesReturnToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalesReturnToolStripMenuItem.Click
+        ' Sales return is entered through the CreditNote form.
+        Dim form As New CreditNote
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+
+
+    Private Sub QuotationToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles QuotationToolStripMenuItem.Click
+        ' Opens QUOTE. Repeated clicks open separate quotation windows.
+        Dim form As New QUOTE
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    Private Sub RentalIssueToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RentalIssueToolStripMenuItem.Click
+        Dim form As New RentIssue
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    Private Sub RentalReturnToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RentalReturnToolStripMenuItem.Click
+        Dim form As New RentReturn
+        form.MdiParent = Me
+        form.Show()
+    End Sub
 
 End Class
 End Namespace

@@ -398,5 +398,88 @@ Partial Public Class Mainform
             MyBase.Dispose(disposing)
         End Try
     End Sub
+    Private Sub ComboPackEntryToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboPackEntryToolStripMenuItem.Click
+        Dim ds As New CombopackNew
+        ds.MdiParent = Me
+        ds.Show()
+    End Sub
+
+    Private Sub RateContractToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RateContractToolStripMenuItem.Click
+        Dim ds As New RTCont
+        ds.MdiParent = Me
+        ds.Show()
+    End Sub
+
+    Private Sub IncomeExpprofit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles IncomeExpprofit.Click
+        Dim frmDashBoardFrm As DashBoardFrm = New DashBoardFrm()
+        frmDashBoardFrm.MdiParent = Me
+        frmDashBoardFrm.Show()
+    End Sub
+
+    Private Sub BusinessUnitToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BusinessUnitToolStripMenuItem.Click
+        Dim frm As New BunitMas
+        frm.MdiParent = Me
+        frm.Show()
+    End Sub
+
+    Private Sub MPnl_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MPnl.Click
+        Dim Mtyu As New BRPNL
+        Mtyu.MdiParent = Me
+        Mtyu.Show()
+    End Sub
+
+    Private Sub DailyTrn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DailyTrn.Click
+        Dim postform As New DailyTrn
+        postform.MdiParent = Me
+        postform.Show()
+    End Sub
+
+    Private Sub Uncleared_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Uncleared.Click
+        Dim frm1 As New Unclearedcheques
+        frm1.MdiParent = Me
+        frm1.Show()
+    End Sub
+
+    Private Sub OfferSettingsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OfferSettingsToolStripMenuItem.Click
+        Dim frm1 As New OfferLink
+        frm1.MdiParent = Me
+        frm1.Show()
+    End Sub
+
+    Private Sub DisagreedVoucherToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DisagreedVoucherToolStripMenuItem.Click
+        Dim ds As New Disagreed
+        ds.MdiParent = Me
+        ds.Show()
+    End Sub
+
+    Private Sub SalesmanMasterToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalesmanMasterToolStripMenuItem1.Click
+        Dim f As New SalesManMaster
+        f.MdiParent = Me
+        f.Show()
+    End Sub
+
+    Private Sub BillEditToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BillEditToolStripMenuItem.Click
+        Dim EB As New BillEdit
+        EB.MdiParent = Me
+        EB.Show()
+    End Sub
+
+
+
+    Private Sub JobBillingToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles JobBillingToolStripMenuItem.Click
+        Dim jbill As New JOBBILL
+        jbill.MdiParent = Me
+        jbill.Show()
+    End Sub
+
+
+
+
+    Private Sub PatchToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PatchToolStripMenuItem.Click
+        Dim frm1 As New Patch
+        frm1.MdiParent = Me
+        frm1.Show()
+    End Sub
+
 End Class
 End Namespace

@@ -21,31 +21,6 @@ Partial Public Class Mainform
 
     End Sub
 
-    ' from Mainform.2.vb: ProfitCentre
-    Private Sub SaveToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Profit_Centre.Click
-        Dim Lobj As New ProfitCentre
-        Lobj.MdiParent = Me
-        Lobj.Show()
-    End Sub
-
-    ' from Mainform.2.vb: CurrencyMas
-    Private Sub PrintSetupToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Currency_Master.Click
-
-
-        Dim Lobj As New CurrencyMas
-        Lobj.MdiParent = Me
-        Lobj.Show()
-
-    End Sub
-
-    ' from Mainform.2.vb: NarrationMaster
-    Private Sub PrintPreviewToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Narration_Master.Click
-
-        Dim Lobj As New NarrationMaster
-        Lobj.MdiParent = Me
-        Lobj.Show()
-    End Sub
-
     ' from Mainform.2.vb: PurchaseRegNew
     Private Sub PurchaseRegisterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
@@ -53,19 +28,6 @@ Partial Public Class Mainform
         Lobj.MdiParent = Me
         Lobj.Show()
 
-    End Sub
-
-    ' from Mainform.4.vb: Aclist
-    ''' <summary>
-    ''' Runs for Aclist clicks. After New, Aclist names the form type and not the menu field of the
-    ''' same name, so renaming either one needs care.
-    ''' </summary>
-    Private Sub SalesReports_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Aclist.Click
-        Dim frm As New Aclist
-        ' Setting MdiParent before Show places the child inside this window. That requires
-        ' Mainform to be an MDI container, otherwise the assignment throws ArgumentException.
-        frm.MdiParent = Me
-        frm.Show()
     End Sub
 
     ' from Mainform.4.vb: gpbill
@@ -76,19 +38,6 @@ Partial Public Class Mainform
         form = New gpbill
         form.MdiParent = Me
         form.Show()
-    End Sub
-
-    ' from Mainform.4.vb: ClosingVoucher
-    Private Sub ExpiryUpdationToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Closing_Stoc_Entry.Click
-        ' Runs for Closing_Stoc_Entry clicks through its Handles clause. When isOpened reports the
-        ' form as open, the empty branch leaves that window as it is and creates no second one.
-        If isOpened(ClosingVoucher) Then
-
-        Else
-            Dim form As New ClosingVoucher
-            form.MdiParent = Me
-            form.Show()
-        End If
     End Sub
 
     ' from Mainform.4.vb: ChangePswd
@@ -125,19 +74,6 @@ Partial Public Class Mainform
         save.Show()
     End Sub
 
-    ' from Mainform.4.vb: ChequeReal
-    Private Sub Re_Ordering_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cheque_clearing_entry.Click
-        ' Runs for Cheque_clearing_entry clicks. An already open ChequeReal window is left as it
-        ' is, and a new one is created only otherwise.
-        If isOpened(ChequeReal) Then
-
-        Else
-            Dim form As New ChequeReal
-            form.MdiParent = Me
-            form.Show()
-        End If
-    End Sub
-
     ' from Mainform.4.vb: AdhocRegNew
     Private Sub Adhoc_Register_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         ' AdhocRegNew is also opened by the AdhocPendingRegister menu item.
@@ -163,64 +99,6 @@ Partial Public Class Mainform
         form.MdiParent = Me
         form.Show()
 
-    End Sub
-
-    ' from Mainform.4.vb: TBNew
-    Private Sub Trialbalance_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Trialbalance.Click
-        Dim form As New TBNew
-
-        form.MdiParent = Me
-        form.Show()
-    End Sub
-
-    ' from Mainform.4.vb: PNLNew
-    Private Sub Pnl_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Pnl.Click
-        Dim form As New PNLNew
-
-        form.MdiParent = Me
-        form.Show()
-    End Sub
-
-    ' from Mainform.4.vb: BsheetNew
-    Private Sub Balancesheet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Balancesheet.Click
-        Dim form As New BsheetNew
-        form.MdiParent = Me
-        form.Show()
-    End Sub
-
-    ' from Mainform.4.vb: SDOUTNew
-    Private Sub LedgerOutstandingToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LedgerOutstandingToolStripMenuItem.Click
-        Dim form As New SDOUTNew
-        form.MdiParent = Me
-        form.Show()
-    End Sub
-
-    ' from Mainform.4.vb: Passbook
-    Private Sub BankPassBookToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BankPassBookToolStripMenuItem.Click
-        Dim form As New Passbook
-        form.MdiParent = Me
-        form.Show()
-    End Sub
-
-    ' from Mainform.4.vb: BRSNew
-    Private Sub BankReconciliationReportToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BankReconciliationReportToolStripMenuItem.Click
-        Dim form As New BRSNew
-        form.MdiParent = Me
-        form.Show()
-    End Sub
-
-    ' from Mainform.4.vb: CashFlowNew
-    Private Sub CashFlowToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CashFlowToolStripMenuItem.Click
-        Dim form As New CashFlowNew
-        form.MdiParent = Me
-        form.Show()
-    End Sub
-
-    ' from Mainform.4.vb: Fundflow
-    Private Sub FundFlowToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FundFlowToolStripMenuItem.Click
-        Dim form As New Fundflow
-        form.MdiParent = Me
-        form.Show()
     End Sub
 
     ' from Mainform.4.vb: TrnListNew
@@ -258,49 +136,6 @@ Partial Public Class Mainform
         form.Show()
     End Sub
 
-    ' from Mainform.4.vb: SalesManMaster
-    Private Sub SalesmanMasterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalesmanMasterToolStripMenuItem.Click
-        Dim form As New SalesManMaster
-        form.MdiParent = Me
-        form.Show()
-    End Sub
-
-    ' from Mainform.4.vb: ProductGroupMaster
-    Private Sub GroupMasterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GroupMasterToolStripMenuItem.Click
-        Dim form As New ProductGroupMaster
-        form.MdiParent = Me
-        form.Show()
-
-    End Sub
-
-    ' from Mainform.4.vb: ProductGroupSubMaster
-    Private Sub SubGroupMasterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SubGroupMasterToolStripMenuItem.Click
-        Dim form As New ProductGroupSubMaster
-        form.MdiParent = Me
-        form.Show()
-    End Sub
-
-    ' from Mainform.4.vb: CompanyMaster
-    Private Sub CompanyMasterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CompanyMasterToolStripMenuItem.Click
-        Dim form As New CompanyMaster
-        form.MdiParent = Me
-        form.Show()
-    End Sub
-
-    ' from Mainform.4.vb: Cusmas
-    Private Sub CustomerMasterToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CustomerMasterToolStripMenuItem.Click
-        Dim form As New Cusmas
-        form.MdiParent = Me
-        form.Show()
-    End Sub
-
-    ' from Mainform.4.vb: Supmas
-    Private Sub SupplierMasterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SupplierMasterToolStripMenuItem.Click
-        Dim form As New Supmas
-        form.MdiParent = Me
-        form.Show()
-    End Sub
-
     ' from Mainform.4.vb: Billcopy
     Private Sub BillCopyToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BillCopyToolStripMenuItem.Click
         Dim form As New Billcopy
@@ -325,34 +160,6 @@ Partial Public Class Mainform
     ' from Mainform.4.vb: Tfrcancel
     Private Sub TransferCancelToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TransferCancelToolStripMenuItem.Click
         Dim form As New Tfrcancel
-        form.MdiParent = Me
-        form.Show()
-    End Sub
-
-    ' from Mainform.4.vb: ProductlistNew
-    Private Sub ItemListToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ItemListToolStripMenuItem.Click
-        Dim form As New ProductlistNew
-        form.MdiParent = Me
-        form.Show()
-    End Sub
-
-    ' from Mainform.4.vb: ComGrpSgrplist
-    Private Sub CompanyGroupSubGroupListToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CompanyGroupSubGroupListToolStripMenuItem.Click
-        Dim form As New ComGrpSgrplist
-        form.MdiParent = Me
-        form.Show()
-    End Sub
-
-    ' from Mainform.4.vb: Combolist
-    Private Sub ComboListToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboListToolStripMenuItem.Click
-        Dim form As New Combolist
-        form.MdiParent = Me
-        form.Show()
-    End Sub
-
-    ' from Mainform.4.vb: Sublist
-    Private Sub SubstituteListToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SubstituteListToolStripMenuItem.Click
-        Dim form As New Sublist
         form.MdiParent = Me
         form.Show()
     End Sub
@@ -554,21 +361,6 @@ Partial Public Class Mainform
         frm.Show()
     End Sub
 
-    ' from Mainform.4.vb: DispatchMaster
-    Private Sub DeliveryMasterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeliveryMasterToolStripMenuItem.Click
-        ' Delivery master is handled by DispatchMaster.
-        Dim frm As New DispatchMaster
-        frm.MdiParent = Me
-        frm.Show()
-    End Sub
-
-    ' from Mainform.4.vb: Location
-    Private Sub LocationMasterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LocationMasterToolStripMenuItem.Click
-        Dim form As New Location
-        form.MdiParent = Me
-        form.Show()
-    End Sub
-
     ' from Mainform.4.vb: Locissue
     Private Sub LocationIssueToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LocationIssueToolStripMenuItem.Click
         ' The location issue menu opens Locissue.
@@ -589,20 +381,6 @@ Partial Public Class Mainform
         Dim frm As New StockEntry
         frm.MdiParent = Me
         frm.Show()
-    End Sub
-
-    ' from Mainform.5.vb: CombopackNew
-    Private Sub ComboPackEntryToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboPackEntryToolStripMenuItem.Click
-        Dim ds As New CombopackNew
-        ds.MdiParent = Me
-        ds.Show()
-    End Sub
-
-    ' from Mainform.5.vb: RTCont
-    Private Sub RateContractToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RateContractToolStripMenuItem.Click
-        Dim ds As New RTCont
-        ds.MdiParent = Me
-        ds.Show()
     End Sub
 
     ' from Mainform.5.vb: PackChange
@@ -626,13 +404,6 @@ Partial Public Class Mainform
         j.Show()
     End Sub
 
-    ' from Mainform.5.vb: DashBoardFrm
-    Private Sub IncomeExpprofit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles IncomeExpprofit.Click
-        Dim frmDashBoardFrm As DashBoardFrm = New DashBoardFrm()
-        frmDashBoardFrm.MdiParent = Me
-        frmDashBoardFrm.Show()
-    End Sub
-
     ' from Mainform.5.vb: QuotDetReg
     Private Sub QtnDetReg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles QtnDetReg.Click
         Dim q As New QuotDetReg
@@ -653,20 +424,6 @@ Partial Public Class Mainform
         Dim frm As New Tracking
         frm.MdiParent = Me
         frm.Show()
-    End Sub
-
-    ' from Mainform.5.vb: BunitMas
-    Private Sub BusinessUnitToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BusinessUnitToolStripMenuItem.Click
-        Dim frm As New BunitMas
-        frm.MdiParent = Me
-        frm.Show()
-    End Sub
-
-    ' from Mainform.5.vb: BRPNL
-    Private Sub MPnl_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MPnl.Click
-        Dim Mtyu As New BRPNL
-        Mtyu.MdiParent = Me
-        Mtyu.Show()
     End Sub
 
     ' from Mainform.5.vb: StockMovement
@@ -746,13 +503,6 @@ Partial Public Class Mainform
         GRC.Show()
     End Sub
 
-    ' from Mainform.5.vb: DailyTrn
-    Private Sub DailyTrn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DailyTrn.Click
-        Dim postform As New DailyTrn
-        postform.MdiParent = Me
-        postform.Show()
-    End Sub
-
     ' from Mainform.5.vb: ImportPuReg
     Private Sub PurchaseRegisterImportToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PurchaseRegisterImportToolStripMenuItem.Click
         Dim p As New ImportPuReg
@@ -809,27 +559,6 @@ Partial Public Class Mainform
         frm1.Show()
     End Sub
 
-    ' from Mainform.5.vb: Unclearedcheques
-    Private Sub Uncleared_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Uncleared.Click
-        Dim frm1 As New Unclearedcheques
-        frm1.MdiParent = Me
-        frm1.Show()
-    End Sub
-
-    ' from Mainform.5.vb: OfferLink
-    Private Sub OfferSettingsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OfferSettingsToolStripMenuItem.Click
-        Dim frm1 As New OfferLink
-        frm1.MdiParent = Me
-        frm1.Show()
-    End Sub
-
-    ' from Mainform.5.vb: Disagreed
-    Private Sub DisagreedVoucherToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DisagreedVoucherToolStripMenuItem.Click
-        Dim ds As New Disagreed
-        ds.MdiParent = Me
-        ds.Show()
-    End Sub
-
     ' from Mainform.5.vb: GSTR1HSNNEW
     Private Sub GSTR1HSNToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GSTR1HSNToolStripMenuItem.Click
         Dim ds As New GSTR1HSNNEW
@@ -849,13 +578,6 @@ Partial Public Class Mainform
         Dim frm1 As New EINVUpload
         frm1.MdiParent = Me
         frm1.Show()
-    End Sub
-
-    ' from Mainform.5.vb: SalesManMaster
-    Private Sub SalesmanMasterToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalesmanMasterToolStripMenuItem1.Click
-        Dim f As New SalesManMaster
-        f.MdiParent = Me
-        f.Show()
     End Sub
 
     ' from Mainform.5.vb: EINV
@@ -930,17 +652,14 @@ Partial Public Class Mainform
 
     End Sub
 
-    ' from Mainform.4.vb: BRJVMCRXgrid
-    Private Sub MOHBarcodeToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BranchwiseJvmcr.Click
-        ' Runs for BranchwiseJvmcr clicks, guarded by isOpened like the other branchwise vouchers.
-        If IsOpened(BRJVMCRXgrid) Then
+    ' from Mainform.4.vb: Pquery
+    Private Sub ProductInfoToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProductInfoToolStripMenuItem.Click
+        ' The product info menu opens Pquery.
+        Dim form As New Pquery
+        form.MdiParent = Me
+        form.Show()
 
-        Else
-            Dim barcode_printing As BRJVMCRXgrid
-            barcode_printing = New BRJVMCRXgrid
-            barcode_printing.MdiParent = Me
-            barcode_printing.Show()
-        End If
+
     End Sub
 
     ' from Mainform.4.vb: DaybookNew
@@ -1096,14 +815,6 @@ Partial Public Class Mainform
         form.Show()
     End Sub
 
-    ' from Mainform.4.vb: DCtoInv
-    Private Sub DCToInvoiceToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DCToInvoiceToolStripMenuItem.Click
-        ' Opens DCtoInv, one new window per click.
-        Dim form As New DCtoInv
-        form.MdiParent = Me
-        form.Show()
-    End Sub
-
     ' from Mainform.4.vb: Billing
     Private Sub BranchTransferToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BranchTransfer.Click
         Dim form As New Billing
@@ -1112,14 +823,6 @@ Partial Public Class Mainform
         ' can tell this window apart from plain billing.
         form.CmbBtyp.SelectedIndex = 1
         form.LblCaption.Text = "BRANCH TRANSFER"
-        form.Show()
-    End Sub
-
-    ' from Mainform.4.vb: CreditNote
-    Private Sub SalesReturnToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalesReturnToolStripMenuItem.Click
-        ' Sales return is entered through the CreditNote form.
-        Dim form As New CreditNote
-        form.MdiParent = Me
         form.Show()
     End Sub
 
@@ -1139,35 +842,6 @@ Partial Public Class Mainform
         form.Show()
     End Sub
 
-    ' from Mainform.4.vb: QUOTE
-    Private Sub QuotationToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles QuotationToolStripMenuItem.Click
-        ' Opens QUOTE. Repeated clicks open separate quotation windows.
-        Dim form As New QUOTE
-        form.MdiParent = Me
-        form.Show()
-    End Sub
-
-    ' from Mainform.4.vb: RentIssue
-    Private Sub RentalIssueToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RentalIssueToolStripMenuItem.Click
-        Dim form As New RentIssue
-        form.MdiParent = Me
-        form.Show()
-    End Sub
-
-    ' from Mainform.4.vb: RentReturn
-    Private Sub RentalReturnToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RentalReturnToolStripMenuItem.Click
-        Dim form As New RentReturn
-        form.MdiParent = Me
-        form.Show()
-    End Sub
-
-    ' from Mainform.5.vb: BillEdit
-    Private Sub BillEditToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BillEditToolStripMenuItem.Click
-        Dim EB As New BillEdit
-        EB.MdiParent = Me
-        EB.Show()
-    End Sub
-
     ' from Mainform.5.vb: RFP
     Private Sub ReToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReToolStripMenuItem.Click
         Dim f As New RFP
@@ -1180,13 +854,6 @@ Partial Public Class Mainform
         Dim JI As New JOBISSUE
         JI.MdiParent = Me
         JI.Show()
-    End Sub
-
-    ' from Mainform.5.vb: JOBBILL
-    Private Sub JobBillingToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles JobBillingToolStripMenuItem.Click
-        Dim jbill As New JOBBILL
-        jbill.MdiParent = Me
-        jbill.Show()
     End Sub
 
     ' from Mainform.5.vb: POSNEW
@@ -1209,13 +876,6 @@ Partial Public Class Mainform
         Dim ds As New GSTR1B2CS
         ds.MdiParent = Me
         ds.Show()
-    End Sub
-
-    ' from Mainform.5.vb: Patch
-    Private Sub PatchToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PatchToolStripMenuItem.Click
-        Dim frm1 As New Patch
-        frm1.MdiParent = Me
-        frm1.Show()
     End Sub
 
 End Class

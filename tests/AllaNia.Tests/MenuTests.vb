@@ -1,0 +1,49 @@
+Imports allaNia
+
+''' <summary>Every screen the build holds opens from its menu item without an exception.</summary>
+Public Class MenuTests
+    <Fact>
+    Public Sub Every_menu_item_opens_its_screen()
+        Ui.Run(Sub()
+                   Dim m = Ui.Login("ADMIN", "admin")
+                   Dim failures As New List(Of String)
+                   Ui.CloseModalForms = True
+                   For Each top As ToolStripMenuItem In m.MainMenuStrip.Items.OfType(Of ToolStripMenuItem)()
+                       For Each item In Leaves(top)
+                           If item.Text.Contains("Unit Selection") Then Continue For
+                           Dim before = Ui.Messages.Count
+                           Try
+                               item.PerformClick()
+                               For i = 1 To 5
+                                   Application.DoEvents()
+                               Next
+                           Catch ex As Exception
+                               failures.Add(item.Text & ": " & ex.GetBaseException().Message)
+                           End Try
+                           For Each child In m.MdiChildren
+                               child.Close()
+                               child.Dispose()
+                           Next
+                           For Each f In Application.OpenForms.OfType(Of Form)().Where(Function(x) x IsNot m AndAlso x.Visible AndAlso x.GetType().Namespace = "allaNia").ToList()
+                               f.Close()
+                           Next
+                       Next
+                   Next
+                   Ui.CloseModalForms = False
+                   Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures))
+               End Sub)
+    End Sub
+
+    Private Shared Iterator Function Leaves(item As ToolStripMenuItem) As IEnumerable(Of ToolStripMenuItem)
+        Dim subs = item.DropDownItems.OfType(Of ToolStripMenuItem)().ToList()
+        If subs.Count = 0 Then
+            Yield item
+        Else
+            For Each s In subs
+                For Each l In Leaves(s)
+                    Yield l
+                Next
+            Next
+        End If
+    End Function
+End Class
