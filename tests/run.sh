@@ -10,8 +10,10 @@ pkgs=$(dotnet nuget locals global-packages -l | sed 's/^global-packages: //')
 export MONO_IOMAP=all
 out=$(mktemp -d)
 rc=0
-xvfb-run -a -s "-screen 0 1280x1024x24" mono "$pkgs/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe" \
-  tests/AllaNia.Tests/bin/Debug/net48/AllaNia.Tests.dll -noappdomain -xml "$out/vb.xml" || rc=1
+# The runner goes beside the tests, so that Application.StartupPath is the folder with the program's files.
+vb=tests/AllaNia.Tests/bin/Debug/net48
+cp "$pkgs"/xunit.runner.console/2.9.3/tools/net48/* "$vb/"
+xvfb-run -a -s "-screen 0 1280x1024x24" mono "$vb/xunit.console.exe" "$vb/AllaNia.Tests.dll" -noappdomain -xml "$out/vb.xml" || rc=1
 for p in tests/*/*.csproj; do
   [ -e "$p" ] || continue
   n=$(basename "$p" .csproj)

@@ -8,25 +8,24 @@ Public Class MenuTests
                    Dim m = Ui.Login("ADMIN", "admin")
                    Dim failures As New List(Of String)
                    Ui.CloseModalForms = True
-                   For Each top As ToolStripMenuItem In m.MainMenuStrip.Items.OfType(Of ToolStripMenuItem)()
-                       For Each item In Leaves(top)
-                           If item.Text.Contains("Unit Selection") Then Continue For
-                           Dim before = Ui.Messages.Count
-                           Try
-                               item.PerformClick()
-                               For i = 1 To 5
-                                   Application.DoEvents()
-                               Next
-                           Catch ex As Exception
-                               failures.Add(item.Text & ": " & ex.GetBaseException().Message)
-                           End Try
-                           For Each child In m.MdiChildren
-                               child.Close()
-                               child.Dispose()
+                   Dim items = m.MainMenuStrip.Items.OfType(Of ToolStripMenuItem)().SelectMany(Function(t) Leaves(t)).ToList()
+                   For Each item In items
+                       ' Unit Selection starts the program over: its own tests cover it.
+                       If item.Text.Contains("Unit Selection") Then Continue For
+                       Try
+                           item.PerformClick()
+                           For i = 1 To 5
+                               Application.DoEvents()
                            Next
-                           For Each f In Application.OpenForms.OfType(Of Form)().Where(Function(x) x IsNot m AndAlso x.Visible AndAlso x.GetType().Namespace = "allaNia").ToList()
-                               f.Close()
-                           Next
+                       Catch ex As Exception
+                           failures.Add(item.Text & ": " & ex.GetBaseException().Message)
+                       End Try
+                       For Each child In m.MdiChildren.ToList()
+                           child.Close()
+                           child.Dispose()
+                       Next
+                       For Each f In Application.OpenForms.OfType(Of Form)().Where(Function(x) x IsNot m AndAlso x.Visible AndAlso x.GetType().Namespace = "allaNia").ToList()
+                           f.Close()
                        Next
                    Next
                    Ui.CloseModalForms = False

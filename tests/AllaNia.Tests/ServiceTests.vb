@@ -48,7 +48,8 @@ Public Class ServiceTests
                    Assert.Equal("TEST PARTY", Back.Acnm)
                    Assert.Equal("LANE 1", Back.Adad1.Trim())
                    Assert.Equal(5000.0, CDbl(Back.Adcrllimit))
-                   Assert.True(Fn.DeleteAcmas("T900", Srv))
+                   ' DeleteAcmas answers True when the service refuses (an account in use).
+                   Assert.False(Fn.DeleteAcmas("T900", Srv))
                    Fn.GetAcmas("T900", Back, Srv)
                    Assert.False(Back.AcExists)
                End Sub)
