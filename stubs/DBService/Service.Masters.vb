@@ -49,6 +49,42 @@ Partial Public Class DBService
         Return Scalar(Cn, "select 1 from " & Table & " where " & Column & " = @v limit 1", "v", Value) IsNot Nothing
     End Function
 
+    ' ---- account documents ----
+
+    ''' <summary>The documents listed for an account (AccMas's document grid reads these five columns in this order).</summary>
+    Public Function fvGetDocuTrn(ByVal Code As String, ByVal TS As String) As DataSet
+        Return GetDataSet(TS, "select DT_SLNO, DT_DES, DT_DT, DT_EDT, DT_FILENAME from docutrn where dt_accod = @code order by dt_slno",
+            "code", Trim(Code))
+    End Function
+
+    ''' <summary>Replaces an account's document list with the rows of the grid's table (DataTable.WriteXml) that have a name.</summary>
+    Public Function fbAddDocuTrn(ByVal Xs As String, ByVal Code As String, ByVal Ts As String) As Boolean
+        Try
+            Dim Doc As New XmlDocument
+            Doc.LoadXml(Xs)
+            Using Cn As NpgsqlConnection = Connect(Ts)
+                Using Tr As NpgsqlTransaction = Cn.BeginTransaction()
+                    Run(Cn, "delete from docutrn where dt_accod = @code", "code", Trim(Code))
+                    For Each Row As XmlNode In Doc.DocumentElement.ChildNodes
+                        If Not TypeOf Row Is XmlElement Then Continue For
+                        Dim X As New XmlData(Row.OuterXml)
+                        If X.Text("DT_DES") = "" Then Continue For
+                        Dim Dt, Edt As Date
+                        Run(Cn, "insert into docutrn (dt_accod, dt_slno, dt_des, dt_dt, dt_edt, dt_filename) values (@code, @slno, @des, @dt, @edt, @file)",
+                            "code", Trim(Code), "slno", X.Int("DT_SLNO"), "des", X.Text("DT_DES"),
+                            "dt", If(Date.TryParse(X.Text("DT_DT"), Dt), CObj(Dt), Nothing), "edt", If(Date.TryParse(X.Text("DT_EDT"), Edt), CObj(Edt), Nothing),
+                            "file", X.Text("DT_FILENAME"))
+                    Next
+                    Tr.Commit()
+                End Using
+            End Using
+            Return True
+        Catch ex As Exception
+            Console.Error.WriteLine("fbAddDocuTrn: " & ex.Message)
+            Return False
+        End Try
+    End Function
+
     ' ---- branches and business units ----
 
     ''' <summary>

@@ -49,3 +49,13 @@ create table delmas (
     dm_nm citext,
     dm_mob citext
 );
+
+-- Account documents (AccMas's document panel: fvGetDocuTrn, fbAddDocuTrn).
+create table docutrn (
+    dt_accod citext,
+    dt_slno int,
+    dt_des citext,
+    dt_dt timestamp,
+    dt_edt timestamp,
+    dt_filename citext
+);
