@@ -1,7 +1,8 @@
 ' Stand-in for the DBService web service: the web methods of the masters (issue 14): group parents
 ' and deletes for AccMas and GroupMaster, branches and business units (Brmas, BranchSwap, BunitMas),
 ' salesmen (SalesManMaster and every salesman lookup), customers and suppliers (Cusmas, Supmas),
-' profit centres, narrations, currencies, locations and delivery men. The deletes of accounts, groups,
+' profit centres, narrations, currencies, locations, delivery men, and the accounts' documents with the
+' document store (UploadFile, GetDocument). The deletes of accounts, groups,
 ' salesmen, profit centres and delivery men answer 1 when the record is in use and so was not deleted
 ' (the forms then say "Transaction Exist"), else 0.
 Imports System.Xml
@@ -83,6 +84,28 @@ Partial Public Class DBService
             Console.Error.WriteLine("fbAddDocuTrn: " & ex.Message)
             Return False
         End Try
+    End Function
+
+    ''' <summary>The master catalog, where the document store lives (UploadFile and GetDocument name no catalog).</summary>
+    Private Const DocumentStore As String = "Initial Catalog=ALLANIAMAS"
+
+    ''' <summary>Keeps a document's bytes under the path the program names (its document folder and file name); answers "OK".</summary>
+    Public Function UploadFile(ByVal f() As Byte, ByVal Destfilename As String, ByVal Username As String, ByVal Pwd As String) As String
+        Using Cn As NpgsqlConnection = Connect(DocumentStore)
+            If Run(Cn, "update docfile set df_data = @data where df_name = @name", "name", Trim(Destfilename), "data", f) = 0 Then
+                Run(Cn, "insert into docfile (df_name, df_data) values (@name, @data)", "name", Trim(Destfilename), "data", f)
+            End If
+        End Using
+        Return "OK"
+    End Function
+
+    ''' <summary>The bytes kept under that path; a fault when there are none.</summary>
+    Public Function GetDocument(ByVal filename As String, ByVal Username As String, ByVal Pwd As String) As Byte()
+        Using Cn As NpgsqlConnection = Connect(DocumentStore)
+            Dim Data As Object = Scalar(Cn, "select df_data from docfile where df_name = @name", "name", Trim(filename))
+            If Data Is Nothing Then Throw New IO.FileNotFoundException("No document " & filename)
+            Return CType(Data, Byte())
+        End Using
     End Function
 
     ' ---- branches and business units ----
