@@ -1,7 +1,8 @@
 ' Stand-in for the DBService web service: the web methods of the masters (issue 14): group parents
 ' and deletes for AccMas and GroupMaster, branches and business units (Brmas, BranchSwap, BunitMas),
 ' salesmen (SalesManMaster and every salesman lookup), customers and suppliers (Cusmas, Supmas),
-' profit centres, narrations, currencies, locations and delivery men. The deletes of accounts, groups,
+' profit centres, narrations, currencies, locations, delivery men, and the accounts' documents with the
+' document store (UploadFile, GetDocument). The deletes of accounts, groups,
 ' salesmen, profit centres and delivery men answer 1 when the record is in use and so was not deleted
 ' (the forms then say "Transaction Exist"), else 0.
 Imports System.Xml
@@ -47,6 +48,64 @@ Partial Public Class DBService
     Private Function Used(ByVal Cn As NpgsqlConnection, ByVal Table As String, ByVal Column As String, ByVal Value As Object) As Boolean
         If Scalar(Cn, "select to_regclass(@t)::text", "t", Table) Is Nothing Then Return False
         Return Scalar(Cn, "select 1 from " & Table & " where " & Column & " = @v limit 1", "v", Value) IsNot Nothing
+    End Function
+
+    ' ---- account documents ----
+
+    ''' <summary>The documents listed for an account (AccMas's document grid reads these five columns in this order).</summary>
+    Public Function fvGetDocuTrn(ByVal Code As String, ByVal TS As String) As DataSet
+        Return GetDataSet(TS, "select DT_SLNO, DT_DES, DT_DT, DT_EDT, DT_FILENAME from docutrn where dt_accod = @code order by dt_slno",
+            "code", Trim(Code))
+    End Function
+
+    ''' <summary>Replaces an account's document list with the rows of the grid's table (DataTable.WriteXml) that have a name.</summary>
+    Public Function fbAddDocuTrn(ByVal Xs As String, ByVal Code As String, ByVal Ts As String) As Boolean
+        Try
+            Dim Doc As New XmlDocument
+            Doc.LoadXml(Xs)
+            Using Cn As NpgsqlConnection = Connect(Ts)
+                Using Tr As NpgsqlTransaction = Cn.BeginTransaction()
+                    Run(Cn, "delete from docutrn where dt_accod = @code", "code", Trim(Code))
+                    For Each Row As XmlNode In Doc.DocumentElement.ChildNodes
+                        If Not TypeOf Row Is XmlElement Then Continue For
+                        Dim X As New XmlData(Row.OuterXml)
+                        If X.Text("DT_DES") = "" Then Continue For
+                        Dim Dt, Edt As Date
+                        Run(Cn, "insert into docutrn (dt_accod, dt_slno, dt_des, dt_dt, dt_edt, dt_filename) values (@code, @slno, @des, @dt, @edt, @file)",
+                            "code", Trim(Code), "slno", X.Int("DT_SLNO"), "des", X.Text("DT_DES"),
+                            "dt", If(Date.TryParse(X.Text("DT_DT"), Dt), CObj(Dt), Nothing), "edt", If(Date.TryParse(X.Text("DT_EDT"), Edt), CObj(Edt), Nothing),
+                            "file", X.Text("DT_FILENAME"))
+                    Next
+                    Tr.Commit()
+                End Using
+            End Using
+            Return True
+        Catch ex As Exception
+            Console.Error.WriteLine("fbAddDocuTrn: " & ex.Message)
+            Return False
+        End Try
+    End Function
+
+    ''' <summary>The master catalog, where the document store lives (UploadFile and GetDocument name no catalog).</summary>
+    Private Const DocumentStore As String = "Initial Catalog=ALLANIAMAS"
+
+    ''' <summary>Keeps a document's bytes under the path the program names (its document folder and file name); answers "OK".</summary>
+    Public Function UploadFile(ByVal f() As Byte, ByVal Destfilename As String, ByVal Username As String, ByVal Pwd As String) As String
+        Using Cn As NpgsqlConnection = Connect(DocumentStore)
+            If Run(Cn, "update docfile set df_data = @data where df_name = @name", "name", Trim(Destfilename), "data", f) = 0 Then
+                Run(Cn, "insert into docfile (df_name, df_data) values (@name, @data)", "name", Trim(Destfilename), "data", f)
+            End If
+        End Using
+        Return "OK"
+    End Function
+
+    ''' <summary>The bytes kept under that path; a fault when there are none.</summary>
+    Public Function GetDocument(ByVal filename As String, ByVal Username As String, ByVal Pwd As String) As Byte()
+        Using Cn As NpgsqlConnection = Connect(DocumentStore)
+            Dim Data As Object = Scalar(Cn, "select df_data from docfile where df_name = @name", "name", Trim(filename))
+            If Data Is Nothing Then Throw New IO.FileNotFoundException("No document " & filename)
+            Return CType(Data, Byte())
+        End Using
     End Function
 
     ' ---- branches and business units ----
