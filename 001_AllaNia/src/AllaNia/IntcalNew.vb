@@ -1,0 +1,219 @@
+Imports DevExpress.XtraGrid
+Imports DevExpress.XtraGrid.Views.Grid
+Imports DevExpress.XtraGrid.Views.Base
+
+Namespace allaNia
+''' <summary>
+''' Interest Calculation (Reports): the interest on the balance of an account (every customer when
+''' the code is blank) day by day between two dates, at the yearly rate given: each balance for
+''' the days it stood, as simple interest on a 365-day year.
+''' </summary>
+Public Class IntcalNew
+    Dim Brdata As New ClassBrmas
+    Dim BrdataFn As New ClassBrmasFn
+    Dim Acdata As New ClassAcmas
+    Dim AcdataFn As New ClassAcmasFn
+    Dim M_Dt As New DataTable
+    Dim Crow As Integer
+
+    Private Sub IntcalNew_Activated(sender As Object, e As EventArgs) Handles MyBase.Activated
+        Me.WindowState = FormWindowState.Maximized
+    End Sub
+
+    Private Sub IntcalNew_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown
+        If e.KeyCode = Keys.Escape Then
+            If MsgBox("Do You Want to Exit", MsgBoxStyle.Question + vbYesNo + MsgBoxStyle.DefaultButton2) = vbYes Then
+                Me.Close()
+            End If
+        ElseIf e.KeyCode = Keys.Enter Then
+            ' Enter moves on like Tab, but for buttons and the grid.
+            If TypeOf Me.ActiveControl Is Button Or TypeOf Me.ActiveControl Is GridControl Then Exit Sub
+            SendKeys.Send("{tab}")
+        End If
+    End Sub
+
+    Private Sub IntcalNew_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        Me.Size = Screen.PrimaryScreen.WorkingArea.Size
+        Panel1.Width = Me.Width - 20
+        Panel1.Height = Me.Height - Panel1.Top - 60
+        GridControl1.Width = Panel1.Width
+        GridControl1.Height = Panel1.Height
+        DbService1.Url = m_URL
+        MskDtf.Value = m_Sysc.AcStartDate
+        MskDtt.Value = Date.Today
+        txtBc.Text = m_DefaultBranch
+        LblBc.Text = ""
+        ' With branch accounting a fixed m_BranchCode locks the branch box, as in the Day Book.
+        If m_Sysc.BranchAccounting = True Then
+            If Len(Trim(m_BranchCode)) <> 0 Then
+                txtBc.ReadOnly = True
+                txtBc.Text = m_BranchCode
+                txtBc.TabStop = False
+            End If
+            If Len(Trim(m_UserBranch)) <> 0 Then
+                txtBc.Enabled = False
+            End If
+        End If
+        If Len(Trim(txtBc.Text)) <> 0 Then
+            BrdataFn.GetBrmas(Trim(txtBc.Text), Brdata, DbService1)
+            LblBc.Text = Brdata.Brnm
+        End If
+    End Sub
+
+    Private Sub txtBc_KeyDown(sender As Object, e As KeyEventArgs) Handles txtBc.KeyDown
+        If e.KeyCode = Keys.F3 Then
+            m_SrchBranch(txtBc, "")
+        End If
+    End Sub
+
+    Private Sub txtBc_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles txtBc.Validating
+        If BtnClose.Focused = True Then Exit Sub
+        ' A blank branch takes every branch.
+        LblBc.Text = ""
+        If Len(Trim(txtBc.Text)) = 0 Then Exit Sub
+        BrdataFn.GetBrmas(Trim(txtBc.Text), Brdata, DbService1)
+        If Brdata.BrExists = False Then
+            e.Cancel = True
+        Else
+            LblBc.Text = Brdata.Brnm
+        End If
+    End Sub
+
+    Private Sub TxtCode_KeyDown(sender As Object, e As KeyEventArgs) Handles TxtCode.KeyDown
+        If e.KeyCode = Keys.F3 Then
+            m_SrchAcmas(TxtCode, "")
+        End If
+    End Sub
+
+    Private Sub TxtCode_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles TxtCode.Validating
+        If BtnClose.Focused = True Then Exit Sub
+        LblAcnm.Text = ""
+        ' A blank code is let through: the report then takes every account.
+        If Len(Trim(TxtCode.Text)) = 0 Then Exit Sub
+        AcdataFn.GetAcmas(Trim(TxtCode.Text), Acdata, DbService1)
+        If Acdata.AcExists = False Then
+            e.Cancel = True
+        Else
+            LblAcnm.Text = Acdata.Acnm & " " & Acdata.Acpl
+        End If
+    End Sub
+
+    Private Sub Load_Details()
+        Dim Ds As New DataSet
+        Dim Dr As DataRow
+        Dim Pcod As String = ""
+        Dim Intr, Tint, Gint As Double
+        GridView1.Columns.Clear()
+        GridControl1.DataSource = Nothing
+        M_Dt = New DataTable
+        M_Dt.Columns.Add(New DataColumn("Code", GetType(String)))
+        M_Dt.Columns.Add(New DataColumn("Account", GetType(String)))
+        M_Dt.Columns.Add(New DataColumn("Date", GetType(String)))
+        M_Dt.Columns.Add(New DataColumn("Debit", GetType(Double)))
+        M_Dt.Columns.Add(New DataColumn("Credit", GetType(Double)))
+        M_Dt.Columns.Add(New DataColumn("Balance", GetType(Double)))
+        M_Dt.Columns.Add(New DataColumn("Days", GetType(Integer)))
+        M_Dt.Columns.Add(New DataColumn("Interest", GetType(Double)))
+        M_Dt.Columns.Add(New DataColumn("s_flg", GetType(String)))
+        Ds = DbService1.fvGetIntCal(m_Constring, Format(MskDtf.Value, "yyyy-MM-dd"), Format(MskDtt.Value, "yyyy-MM-dd"), Trim(txtBc.Text), Trim(TxtCode.Text), "", "SERVICE_USER", "SERVICE_PASSWORD")
+        For Each Dr In Ds.Tables(0).Rows
+            ' A change of account closes the one before with its interest.
+            If Pcod <> "" And Pcod <> Trim(RnullS(Dr("ac_cod"))) Then
+                M_Dt.Rows.Add("", "Total", "", 0, 0, 0, 0, Val(TransformN(Tint, 15, m_IDecpos, True, "")), "*")
+                Tint = 0
+            End If
+            ' Example: 10000 at 18% for 30 days = 10000 x 18 / 100 / 365 x 30, about 147.95. A
+            ' credit balance gives a negative figure.
+            Intr = rnull(Dr("balance")) * Val(Txtint.Text) / 100 / 365 * rnull(Dr("days"))
+            Tint = Tint + Intr
+            Gint = Gint + Intr
+            M_Dt.Rows.Add(IIf(Pcod <> Trim(RnullS(Dr("ac_cod"))), Trim(RnullS(Dr("ac_cod"))), ""),
+                          IIf(Pcod <> Trim(RnullS(Dr("ac_cod"))), Trim(RnullS(Dr("ac_nm"))) & " " & Trim(RnullS(Dr("ac_pl"))), ""),
+                          Format(Rnulld(Dr("le_dt")), "dd/MM/yyyy"), Val(TransformN(rnull(Dr("debit")), 15, m_IDecpos, True, "")), Val(TransformN(rnull(Dr("credit")), 15, m_IDecpos, True, "")),
+                          Val(TransformN(rnull(Dr("balance")), 15, m_IDecpos, True, "")), rnull(Dr("days")), Val(TransformN(Intr, 15, m_IDecpos, True, "")), "")
+            Pcod = Trim(RnullS(Dr("ac_cod")))
+        Next
+        If Pcod <> "" Then M_Dt.Rows.Add("", "Total", "", 0, 0, 0, 0, Val(TransformN(Tint, 15, m_IDecpos, True, "")), "*")
+        If Len(Trim(TxtCode.Text)) = 0 Then M_Dt.Rows.Add("", "Grand Total", "", 0, 0, 0, 0, Val(TransformN(Gint, 15, m_IDecpos, True, "")), "*")
+        GridControl1.DataSource = M_Dt
+        Try
+            For Each Cnm As String In New String() {"Debit", "Credit", "Balance", "Interest"}
+                GridView1.Columns(Cnm).DisplayFormat.FormatType = DevExpress.Utils.FormatType.Numeric
+                GridView1.Columns(Cnm).DisplayFormat.FormatString = "N" & Trim(Str(m_IDecpos))
+                GridView1.Columns(Cnm).AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Far
+                GridView1.Columns(Cnm).AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Far
+            Next
+            GridView1.Columns("Account").Width = 220
+            GridView1.Columns("s_flg").Visible = False
+        Catch ex As Exception
+        End Try
+        GridView1.Focus()
+    End Sub
+
+    Private Sub BtnOk_Click(sender As Object, e As EventArgs) Handles BtnOk.Click
+        BtnOk.Enabled = False
+        Load_Details()
+        BtnOk.Enabled = True
+    End Sub
+
+    Private Sub BtnClose_Click(sender As Object, e As EventArgs) Handles BtnClose.Click
+        Me.Close()
+        Me.Dispose()
+    End Sub
+
+    Private Sub BtnPrint_Click(sender As Object, e As EventArgs) Handles BtnPrint.Click
+        GridView1.OptionsPrint.RtfPageHeader = m_sFirm & vbCrLf & "Interest Calculation from " & Format(MskDtf.Value, "dd/MM/yyyy") & " To " & Format(MskDtt.Value, "dd/MM/yyyy") & " at " & Val(Txtint.Text) & "%"
+        PrintingSystem1.PageSettings.TopMargin = 0
+        PrintingSystem1.PageSettings.BottomMargin = 5
+        PrintingSystem1.PageSettings.LeftMargin = 5
+        PrintingSystem1.PageSettings.RightMargin = 5
+        PrintingSystem1.PageSettings.PaperKind = System.Drawing.Printing.PaperKind.A4
+        GridView1.ShowRibbonPrintPreview()
+    End Sub
+
+    Private Sub GridView1_FocusedRowChanged(sender As Object, e As FocusedRowChangedEventArgs) Handles GridView1.FocusedRowChanged
+        Crow = e.FocusedRowHandle
+    End Sub
+
+    Private Sub GridView1_RowCellStyle(sender As Object, e As RowCellStyleEventArgs) Handles GridView1.RowCellStyle
+        Try
+            ' Balance and total rows carry "*" in s_flg and are drawn bold on light blue.
+            If RnullS(GridView1.GetRowCellValue(e.RowHandle, "s_flg")) = "*" Then
+                e.Appearance.BackColor = Color.LightBlue
+                e.Appearance.ForeColor = Color.Black
+                e.Appearance.Font = New Font(e.Appearance.Font, FontStyle.Bold)
+            End If
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub CmbExport_SelectedIndexChanged(sender As Object, e As EventArgs) Handles CmbExport.SelectedIndexChanged
+        ExportTo()
+    End Sub
+
+    ''' <summary>
+    ''' Exports GridView1 in the format picked in CmbExport: XLSX, XLS, PDF, DOCX, HTML, CSV, RTF,
+    ''' MHT or Text.
+    ''' </summary>
+    Private Sub ExportTo()
+        Dim Stp As String
+        Dim Ext() As String = {"xlsx", "xls", "PDF", "Docx", "HTML", "CSV", "RTF", "MHT", "TXT"}
+        If CmbExport.SelectedIndex < 0 Then Exit Sub
+        SaveFileDialog1.FileName = "INTCAL"
+        SaveFileDialog1.DefaultExt = Ext(CmbExport.SelectedIndex)
+        If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
+        Stp = SaveFileDialog1.FileName
+        Select Case CmbExport.SelectedIndex
+            Case 0 : GridView1.ExportToXlsx(Stp)
+            Case 1 : GridView1.ExportToXls(Stp)
+            Case 2 : GridView1.ExportToPdf(Stp)
+            Case 3 : GridView1.ExportToDocx(Stp)
+            Case 4 : GridView1.ExportToHtml(Stp)
+            Case 5 : GridView1.ExportToCsv(Stp)
+            Case 6 : GridView1.ExportToRtf(Stp)
+            Case 7 : GridView1.ExportToMht(Stp)
+            Case 8 : GridView1.ExportToText(Stp)
+        End Select
+    End Sub
+End Class
+End Namespace
