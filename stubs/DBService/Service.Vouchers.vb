@@ -17,6 +17,11 @@ Partial Public Class DBService
         "from ledger left join acmas on ac_id = le_acid left join brmas on br_id = le_brid left join profit on pr_id = le_prid " &
         "left join nar on na_vtyp = le_vtyp and na_vn = le_vn "
 
+    ' Vouchers whose bill panel (its line 1) settles the bills of the header account (le_sn 0).
+    Private Function HeadBills(ByVal Vtyp As String) As Boolean
+        Return Vtyp = "OC" OrElse Vtyp = "OD" OrElse Vtyp = "06"
+    End Function
+
     ' Postings of the discounts given in bill-wise adjustments, by voucher type.
     Private Function DiscountVtyp(ByVal Vtyp As String) As String
         Select Case Vtyp
@@ -79,6 +84,10 @@ Partial Public Class DBService
     Public Function fvGetLastODRVou(ByVal X As String) As Double
         Return NextVou(X, "OD")
     End Function
+
+    Public Function fvGetLastCLVou(ByVal sCons As String) As Double
+        Return NextVou(sCons, "Cl")
+    End Function
 #End Region
 
 #Region "Saving vouchers"
@@ -106,6 +115,10 @@ Partial Public Class DBService
         Return SaveVoucher(sCons, "Se", Ts, Det, Comp, "")
     End Function
 
+    Public Function fbAddRevou(ByVal Ts As String, ByVal Det As String, ByVal s As String, ByVal Comp As String) As Boolean
+        Return SaveVoucher(s, "Re", Ts, Det, Comp, "")
+    End Function
+
     Public Function fbAddPUVou(ByVal Ts As String, ByVal Det As String, ByVal sCons As String, ByVal Comp As String) As Boolean
         Return SaveVoucher(sCons, "04", Ts, Det, Comp, "2")
     End Function
@@ -128,6 +141,11 @@ Partial Public Class DBService
 
     Public Function fbAddODRVou(ByVal Ts As String, ByVal Det As String, ByVal sCons As String, ByVal Comp As String) As Boolean
         Return SaveVoucher(sCons, "OD", Ts, Det, Comp, "1")
+    End Function
+
+    ''' <summary>The closing-stock voucher ('Cl') of ClosingVoucher; it has no bill-wise adjustment.</summary>
+    Public Function fbAddCLVou(ByVal Ts As String, ByVal Det As String, ByVal sCons As String) As Boolean
+        Return SaveVoucher(sCons, "Cl", Ts, Det, "", "")
     End Function
 
     ''' <summary>
@@ -205,12 +223,12 @@ Partial Public Class DBService
 
                     ' The workstation's adjustments of each line become the voucher's col rows.
                     Run(Cn, "insert into col (co_vtyp, co_vn, co_sn, co_dt, co_tc, co_bno, co_bdt, co_amt, co_ldis, co_cod, co_acid, co_brid, co_bc, " &
-                        "co_avtyp, co_avn, co_asn) select @vtyp, @vn, hc_sn, le_dt, hc_tc, hc_bno, hc_bdt, coalesce(hc_amt, 0) + coalesce(hc_dis, 0), " &
+                        "co_avtyp, co_avn, co_asn) select @vtyp, @vn, le_sn, le_dt, hc_tc, hc_bno, hc_bdt, coalesce(hc_amt, 0) + coalesce(hc_dis, 0), " &
                         "coalesce(hc_dis, 0), le_cod, le_acid, coalesce(nullif(hc_brid, 0), le_brid), coalesce(nullif(hc_bc, ''), le_bc), hc_avtyp, hc_avn, hc_asn " &
-                        "from hashcol join ledger on le_vtyp = @vtyp and le_vn = @vn and le_sn = hc_sn " &
-                        "where hc_vtyp = @vtyp and hc_vn = @fvn and hc_comp = @comp and hc_sn > 0 and coalesce(hc_bno, '') <> 'OAC' " &
+                        "from hashcol join ledger on le_vtyp = @vtyp and le_vn = @vn and le_sn = case when @hb = 1 then 0 else hc_sn end " &
+                        "where hc_vtyp = @vtyp and hc_vn = @fvn and hc_comp = @comp and coalesce(hc_bno, '') <> 'OAC' " &
                         "and (coalesce(hc_amt, 0) <> 0 or coalesce(hc_dis, 0) <> 0)",
-                        "vtyp", Vtyp, "vn", Vn, "fvn", FormVn, "comp", Comp)
+                        "vtyp", Vtyp, "vn", Vn, "fvn", FormVn, "comp", Comp, "hb", If(HeadBills(Vtyp), 1, 0))
                     ' Discounts allowed in the adjustments: the line's account on its own side, the
                     ' discount account (sysc) on the other.
                     Dim DisCod As String = If(Scalar(Cn, "select sy_discode from sysc limit 1"), "").ToString()
@@ -234,7 +252,7 @@ Partial Public Class DBService
                         "select le_vtyp, le_vn, le_sn, le_dt, case when ac_untyp = 'SD' then '1' else '2' end, 'OAC', le_dt, " &
                         "le_amt - coalesce((select sum(co_amt - coalesce(co_ldis, 0)) from col where co_vtyp = le_vtyp and co_vn = le_vn and co_sn = le_sn), 0), " &
                         "0, le_cod, le_acid, le_brid, le_bc from ledger join acmas on ac_id = le_acid " &
-                        "where le_vtyp = @vtyp and le_vn = @vn and le_sn > 0 and ((ac_untyp = 'SD' and le_tc = '2') or (ac_untyp = 'SC' and le_tc = '1')) " &
+                        "where le_vtyp = @vtyp and le_vn = @vn and ((ac_untyp = 'SD' and le_tc = '2') or (ac_untyp = 'SC' and le_tc = '1')) " &
                         "and le_amt - coalesce((select sum(co_amt - coalesce(co_ldis, 0)) from col where co_vtyp = le_vtyp and co_vn = le_vn and co_sn = le_sn), 0) > 0.001",
                         "vtyp", Vtyp, "vn", Vn)
                     Run(Cn, "delete from hashcol where hc_vtyp = @vtyp and hc_vn = @fvn and hc_comp = @comp", "vtyp", Vtyp, "fvn", FormVn, "comp", Comp)
@@ -316,7 +334,7 @@ Partial Public Class DBService
         Using Cn As NpgsqlConnection = Connect(sCons)
             Run(Cn, "delete from hashcol where hc_vtyp = @vtyp and hc_vn = @vn and hc_comp = @comp", "vtyp", Vtyp, "vn", Vn, "comp", Comp)
             Run(Cn, "insert into hashcol (hc_vtyp, hc_vn, hc_comp, hc_sn, hc_bno, hc_bdt, hc_amt, hc_dis, hc_dc, hc_dr, hc_cod, hc_tc, hc_bc, " &
-                "hc_acid, hc_brid, hc_avtyp, hc_avn, hc_asn) select co_vtyp, co_vn, @comp, co_sn, co_bno, co_bdt, co_amt - coalesce(co_ldis, 0), " &
+                "hc_acid, hc_brid, hc_avtyp, hc_avn, hc_asn) select co_vtyp, co_vn, @comp, case when co_sn = 0 then 1 else co_sn end, co_bno, co_bdt, co_amt - coalesce(co_ldis, 0), " &
                 "coalesce(co_ldis, 0), 0, 0, co_cod, co_tc, co_bc, co_acid, co_brid, co_avtyp, co_avn, co_asn from col " &
                 "where co_vtyp = @vtyp and co_vn = @vn and co_bno <> 'OAC'", "vtyp", Vtyp, "vn", Vn, "comp", Comp)
             If Not WithHead Then
@@ -337,6 +355,14 @@ Partial Public Class DBService
 
     Public Function fvGetSRV(ByVal sCons As String, ByVal DVn As Double, ByVal Comp As String) As DataSet
         Return LoadVoucher(sCons, "07", DVn, Comp, False, Nothing)
+    End Function
+
+    Public Function fvGetCLVou(ByVal sCons As String, ByVal DVn As Double) As DataSet
+        Return LoadVoucher(sCons, "Cl", DVn, "", False, Nothing)
+    End Function
+
+    Public Function fvGetReVou(ByVal sCons As String, ByVal DVn As Double, ByVal Comp As String) As DataSet
+        Return LoadVoucher(sCons, "Re", DVn, Comp, False, Nothing)
     End Function
 
     Public Function fvGetOpVou(ByVal sCons As String, ByVal DVn As Double, ByVal Comp As String) As DataSet
@@ -586,6 +612,177 @@ Partial Public Class DBService
                 "and le_dt < cast(@dt as timestamp) + interval '1 day' and (cast(@bc as text) = '' or le_bc = @bc)",
                 "cod", Trim(sCode), "dt", Dt, "bc", Trim(Brcod)))
         End Using
+    End Function
+#End Region
+
+#Region "Cash receipts, cheque receipts and cheque returns"
+    ' A receipt read back for CashRctMST, ChRCTMST and ChequeRtn (ClassAcRctFn.FillHead): its party
+    ' line (le_sn 1), with the cash or bank account on the other side as cr_obc and a return's bank
+    ' charge (its line 2) as cr_lbc. A branch code that names no branch does not filter.
+    Private Const AcRctSelect As String = "select c.le_rn as cr_rctno, c.le_dt as cr_dt, c.le_rc as cr_rc, c.le_cod as cr_cucod, " &
+        "a.ac_nm as cr_party, c.le_usr as cr_user, c.le_chn as cr_chequeno, c.le_chdt as cr_chequedt, c.le_amt as cr_chequeamt, " &
+        "c.le_bc as cr_brcod, c.le_brid as cr_brid, c.le_opc as cr_obc, b.ac_nm as cr_obcname, coalesce((select sum(x.le_amt) from ledger x " &
+        "where x.le_vtyp = c.le_vtyp and x.le_vn = c.le_vn and x.le_sn = 2), 0) as cr_lbc, c.le_cdt as cr_cdt, c.le_flg as cr_flg " &
+        "from ledger c left join acmas a on a.ac_id = c.le_acid left join acmas b on b.ac_cod = c.le_opc " &
+        "where c.le_vtyp = @vtyp and c.le_vn = @vn and c.le_sn = 1 and (not exists (select 1 from brmas where br_cod = @bc) or c.le_bc = @bc)"
+
+    Public Function fvGetCASHRCT(ByVal sc As String, ByVal DVn As Double, ByVal Brcod As String) As DataSet
+        Return GetDataSet(sc, AcRctSelect, "vtyp", "Ca", "vn", DVn, "bc", Trim(Brcod))
+    End Function
+
+    Public Function fvGetCHRCT(ByVal sc As String, ByVal DVn As Double, ByVal Brcod As String) As DataSet
+        Return GetDataSet(sc, AcRctSelect, "vtyp", "CC", "vn", DVn, "bc", Trim(Brcod))
+    End Function
+
+    Public Function fvGetCHRTN(ByVal sc As String, ByVal DVn As Double, ByVal Brcod As String) As DataSet
+        Return GetDataSet(sc, AcRctSelect, "vtyp", "RT", "vn", DVn, "bc", Trim(Brcod))
+    End Function
+
+    Public Function Add_CASHRCT(ByVal VN As Double, ByVal Rctno As String, ByVal Brcod As String, ByVal Usr As String, ByVal HXS As String, ByVal EDITFLG As Integer, ByVal DXS As String, ByVal Wsname As String, ByVal Wpwd As String, ByVal sCons As String) As String
+        Return SaveAcRct(sCons, "Ca", VN, Rctno, Brcod, Usr, HXS, EDITFLG, DXS)
+    End Function
+
+    Public Function Add_CHRCT(ByVal VN As Double, ByVal Brcod As String, ByVal Usr As String, ByVal HXS As String, ByVal EDITFLG As Integer, ByVal DXS As String, ByVal Wsname As String, ByVal Wpwd As String, ByVal sCons As String) As String
+        Return SaveAcRct(sCons, "CC", VN, "", Brcod, Usr, HXS, EDITFLG, DXS)
+    End Function
+
+    Public Function ADD_CHRTN(ByVal VN As Double, ByVal Brcod As String, ByVal Usr As String, ByVal Editflag As Integer, ByVal HXS As String, ByVal Wsname As String, ByVal Wpwd As String, ByVal sCons As String) As String
+        Return SaveAcRct(sCons, "RT", VN, "", Brcod, Usr, HXS, Editflag, "")
+    End Function
+
+    ''' <summary>
+    ''' Saves a cash receipt ('Ca'), cheque receipt ('CC') or cheque return ('RT') from its head row
+    ''' (HXS: H_DT, H_OBC, H_BRCOD, H_CUCOD, H_RC, H_CHENO, H_CHDT, H_AMT, H_CDT, H_FLG, and for a
+    ''' return H_BC, H_CHVN, H_CHTYP, H_RVSNO) and the bills it settles (DXS: C_BNO, C_BDT, C_AMT,
+    ''' C_DIS). A receipt credits the party (line 1) and debits the cash account of the branch or
+    ''' the bank H_OBC (line 0); a return takes the cheque receipt line back, debiting the party
+    ''' with the cheque (line 1) and the bank charge (line 2). Answers the receipt number, or
+    ''' "Error: " and the reason.
+    ''' </summary>
+    Private Function SaveAcRct(ByVal sCons As String, ByVal Vtyp As String, ByVal VN As Double, ByVal Rctno As String, ByVal Brcod As String,
+            ByVal Usr As String, ByVal HXS As String, ByVal EditFlg As Integer, ByVal DXS As String) As String
+        Try
+            Dim H As Dictionary(Of String, String) = DetRows(HXS)(0)
+            Dim Bills As List(Of Dictionary(Of String, String)) = DetRows(DXS)
+            Using Cn As NpgsqlConnection = Connect(sCons)
+                Using Tr As NpgsqlTransaction = Cn.BeginTransaction()
+                    If EditFlg = 0 OrElse VN = 0 Then
+                        VN = CDbl(Scalar(Cn, "select coalesce(max(le_vn), 0) + 1 from ledger where le_vtyp = @vtyp", "vtyp", Vtyp))
+                    End If
+                    Dim Dt As Object = ToDate(Field(H, "H_DT"))
+                    Dim Bc As String = Nothing
+                    For Each B As String In New String() {Brcod, Field(H, "H_BRCOD")}
+                        If Bc Is Nothing AndAlso Scalar(Cn, "select br_cod from brmas where br_cod = @cod", "cod", Trim(B)) IsNot Nothing Then Bc = UCase(Trim(B))
+                    Next
+                    If Bc Is Nothing Then Bc = If(Scalar(Cn, "select sy_branch from sysc limit 1"), "").ToString()
+                    Dim Brid As Object = IdOf(Cn, "select br_id from brmas where br_cod = @cod", Bc, 0)
+                    Dim Cod As String = UCase(Field(H, "H_CUCOD"))
+                    Dim Acid As Object = IdOf(Cn, "select ac_id from acmas where ac_cod = @cod", Cod, 0)
+                    Dim Bank As String = UCase(Field(H, "H_OBC"))
+                    If Bank = "" Then
+                        Bank = If(Scalar(Cn, "select coalesce(nullif(br_accod, ''), (select sy_cs from sysc limit 1)) from brmas where br_cod = @bc", "bc", Bc), "").ToString()
+                    End If
+                    Dim BankAcid As Object = IdOf(Cn, "select ac_id from acmas where ac_cod = @cod", Bank, 0)
+                    Dim Amt As Double = Val(Field(H, "H_AMT"))
+                    Dim Chn As String = Field(H, "H_CHENO")
+                    Dim Chdt As Object = ToDate(Field(H, "H_CHDT"))
+                    Dim Cdt As Object = ToDate(Field(H, "H_CDT"))
+                    If Cdt Is Nothing Then Cdt = Dt
+                    If Vtyp = "Ca" Then
+                        If Trim(Rctno) = "" Then Rctno = CStr(VN)
+                    Else
+                        Rctno = Chn
+                    End If
+
+                    ' The cheque line an earlier save of this return took back is given back first.
+                    Run(Cn, "update ledger l set le_flg = '' from ledger r where r.le_vtyp = @vtyp and r.le_vn = @vn and r.le_rvtyp is not null " &
+                        "and l.le_vtyp = r.le_rvtyp and l.le_vn = r.le_rvn and l.le_sn = r.le_rsn", "vtyp", Vtyp, "vn", VN)
+                    Run(Cn, "delete from ledger where le_vn = @vn and (le_vtyp = @vtyp or le_vtyp = @dvtyp)", "vn", VN, "vtyp", Vtyp, "dvtyp", If(Vtyp = "Ca", "Cd", Vtyp))
+                    Run(Cn, "delete from col where co_vtyp = @vtyp and co_vn = @vn", "vtyp", Vtyp, "vn", VN)
+
+                    If Vtyp = "RT" Then
+                        Dim Charge As Double = Val(Field(H, "H_BC"))
+                        AddLedger(Cn, Vtyp, VN, 0, Dt, Bank, BankAcid, "2", Amt + Charge, Rctno, "", Cdt, Chdt, Chn, Nothing, "", "", Nothing, Bc, Brid, Field(H, "H_RC"), Cod, Acid)
+                        AddLedger(Cn, Vtyp, VN, 1, Dt, Cod, Acid, "1", Amt, Rctno, "", Cdt, Chdt, Chn, Nothing, "", "", Nothing, Bc, Brid, Field(H, "H_RC"), Bank, BankAcid)
+                        If Charge <> 0 Then
+                            AddLedger(Cn, Vtyp, VN, 2, Dt, Cod, Acid, "1", Charge, Rctno, "BANK CHARGE", Cdt, Chdt, Chn, Nothing, "", "", Nothing, Bc, Brid, Field(H, "H_RC"), Bank, BankAcid)
+                        End If
+                        If Field(H, "H_CHTYP") <> "" Then
+                            Run(Cn, "update ledger set le_rvtyp = @rvtyp, le_rvn = @rvn, le_rsn = @rsn where le_vtyp = @vtyp and le_vn = @vn and le_sn = 1",
+                                "rvtyp", Field(H, "H_CHTYP"), "rvn", Val(Field(H, "H_CHVN")), "rsn", CInt(Val(Field(H, "H_RVSNO"))), "vtyp", Vtyp, "vn", VN)
+                            Run(Cn, "update ledger set le_flg = '*' where le_vtyp = @rvtyp and le_vn = @rvn and le_sn = @rsn",
+                                "rvtyp", Field(H, "H_CHTYP"), "rvn", Val(Field(H, "H_CHVN")), "rsn", CInt(Val(Field(H, "H_RVSNO"))))
+                        End If
+                    Else
+                        AddLedger(Cn, Vtyp, VN, 0, Dt, Bank, BankAcid, "1", Amt, Rctno, "", Cdt, Chdt, Chn, Nothing, Field(H, "H_FLG"), "", Nothing, Bc, Brid, Field(H, "H_RC"), Cod, Acid)
+                        AddLedger(Cn, Vtyp, VN, 1, Dt, Cod, Acid, "2", Amt, Rctno, "", Cdt, Chdt, Chn, Nothing, Field(H, "H_FLG"), "", Nothing, Bc, Brid, Field(H, "H_RC"), Bank, BankAcid)
+                        Dim Adjusted As Double = 0
+                        Dim Dis As Double = 0
+                        For Each C As Dictionary(Of String, String) In Bills
+                            If Val(Field(C, "C_AMT")) = 0 AndAlso Val(Field(C, "C_DIS")) = 0 Then Continue For
+                            Adjusted += Val(Field(C, "C_AMT"))
+                            Dis += Val(Field(C, "C_DIS"))
+                            Run(Cn, "insert into col (co_vtyp, co_vn, co_sn, co_dt, co_tc, co_bno, co_bdt, co_amt, co_ldis, co_cod, co_acid, co_brid, co_bc) " &
+                                "values (@vtyp, @vn, 1, @dt, '1', @bno, @bdt, @amt, @dis, @cod, @acid, @brid, @bc)",
+                                "vtyp", Vtyp, "vn", VN, "dt", Dt, "bno", Field(C, "C_BNO"), "bdt", ToDate(Field(C, "C_BDT")),
+                                "amt", Val(Field(C, "C_AMT")) + Val(Field(C, "C_DIS")), "dis", Val(Field(C, "C_DIS")), "cod", Cod, "acid", Acid, "brid", Brid, "bc", Bc)
+                        Next
+                        ' The discount of a cash receipt: the party credited, the discount account (sysc) debited.
+                        Dim DisCod As String = If(Scalar(Cn, "select sy_discode from sysc limit 1"), "").ToString()
+                        If Vtyp = "Ca" AndAlso Dis <> 0 AndAlso Trim(DisCod) <> "" Then
+                            Dim DisAcid As Object = IdOf(Cn, "select ac_id from acmas where ac_cod = @cod", DisCod, 0)
+                            AddLedger(Cn, "Cd", VN, 1, Dt, Cod, Acid, "2", Dis, Rctno, "", Dt, Nothing, "", Nothing, "", "", Nothing, Bc, Brid, "", UCase(DisCod), DisAcid)
+                            AddLedger(Cn, "Cd", VN, 1, Dt, UCase(DisCod), DisAcid, "1", Dis, Rctno, "", Dt, Nothing, "", Nothing, "", "", Nothing, Bc, Brid, "", Cod, Acid)
+                        End If
+                        ' What the receipt leaves unadjusted stays on account.
+                        If Amt - Adjusted > 0.001 Then
+                            Run(Cn, "insert into col (co_vtyp, co_vn, co_sn, co_dt, co_tc, co_bno, co_bdt, co_amt, co_ldis, co_cod, co_acid, co_brid, co_bc) " &
+                                "values (@vtyp, @vn, 1, @dt, '1', 'OAC', @dt, @amt, 0, @cod, @acid, @brid, @bc)",
+                                "vtyp", Vtyp, "vn", VN, "dt", Dt, "amt", Amt - Adjusted, "cod", Cod, "acid", Acid, "brid", Brid, "bc", Bc)
+                        End If
+                    End If
+                    Run(Cn, "update ledger set le_usr = @usr where le_vtyp = @vtyp and le_vn = @vn", "usr", Usr, "vtyp", Vtyp, "vn", VN)
+                    Tr.Commit()
+                End Using
+            End Using
+            Return Rctno
+        Catch ex As Exception
+            Console.Error.WriteLine("SaveAcRct " & Vtyp & ": " & ex.Message)
+            Return "Error: " & ex.Message
+        End Try
+    End Function
+#End Region
+#Region "Cheque clearing"
+    ''' <summary>
+    ''' The entries of bank account Cod dated dtf to dtt (branch Brcod, or every branch when it is
+    ''' blank) for ChequeReal: Opt 0 those not yet cleared, 1 the cleared ones, 2 all. An entry is
+    ''' cleared when its le_flg is 'Y'; le_cdt is then its clearing date.
+    ''' </summary>
+    Public Function fvGetBrsentry(ByVal sCons As String, ByVal dtf As String, ByVal dtt As String, ByVal Brcod As String, ByVal Cod As String, ByVal Opt As Integer, ByVal Wusr As String, ByVal Wpwd As String) As DataSet
+        Return GetDataSet(sCons, "select l.le_id, l.le_dt, l.le_vtyp, l.le_vn, l.le_opc, o.ac_nm, l.le_rn, l.le_chn, l.le_chdt, " &
+            "case when l.le_tc = '1' then l.le_amt else 0 end as le_DRamt, case when l.le_tc = '2' then l.le_amt else 0 end as le_CRamt, " &
+            "case when coalesce(l.le_flg, '') = 'Y' then l.le_cdt end as le_cdt, l.le_flg from ledger l left join acmas o on o.ac_cod = l.le_opc " &
+            "where l.le_cod = @cod and (cast(@bc as text) = '' or l.le_bc = @bc) and l.le_dt >= cast(@f as timestamp) " &
+            "and l.le_dt < cast(@t as timestamp) + interval '1 day' and l.le_amt <> 0 " &
+            "and (@opt = 2 or (@opt = 1 and coalesce(l.le_flg, '') = 'Y') or (@opt = 0 and coalesce(l.le_flg, '') <> 'Y')) " &
+            "order by l.le_dt, l.le_vtyp, l.le_vn, l.le_sn",
+            "cod", Trim(Cod), "bc", Trim(Brcod), "f", dtf, "t", dtt, "opt", Opt)
+    End Function
+
+    ''' <summary>Sets the clearing date and flag ('Y' cleared, '' not) of ledger entry ID.</summary>
+    Public Function fbUPD_BRSENT(ByVal DT As String, ByVal fLG As String, ByVal ID As Double, ByVal sCons As String, ByVal Wusr As String, ByVal Wpwd As String) As Boolean
+        Return Execute(sCons, "update ledger set le_cdt = @dt, le_flg = @flg where le_id = @id", "dt", ToDate(DT), "flg", Trim(fLG), "id", CLng(ID)) = 1
+    End Function
+
+    ''' <summary>
+    ''' The balance of bank account acid up to ToDt in the books (BOOKBAL) and as cleared by the bank
+    ''' (BANKBAL, the entries flagged 'Y' with a clearing date up to ToDt), in branch Brid (0: all).
+    ''' </summary>
+    Public Function GetBRSBAL(ByVal TS As String, ByVal ToDt As String, ByRef Brid As Double, ByVal acid As Double) As DataSet
+        Return GetDataSet(TS, "select coalesce(sum(case when le_dt < cast(@t as timestamp) + interval '1 day' then le_amt * le_trn end), 0) as ""BOOKBAL"", " &
+            "coalesce(sum(case when coalesce(le_flg, '') = 'Y' and le_cdt < cast(@t as timestamp) + interval '1 day' then le_amt * le_trn end), 0) as ""BANKBAL"" " &
+            "from ledger where le_acid = @acid and (@brid = 0 or le_brid = @brid)",
+            "t", ToDt, "acid", CLng(acid), "brid", CLng(Brid))
     End Function
 #End Region
 End Class
