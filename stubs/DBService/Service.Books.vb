@@ -366,26 +366,29 @@ Partial Public Class DBService
     End Function
 
     ''' <summary>
-    ''' The pass book of bank account Cf: its lines cleared (le_cdt) between the dates, in branch
-    ''' Brcod, by clearing date, with the account on the other side; Table1 holds the cleared
-    ''' balance before FromDt (opb).
+    ''' The pass book of bank account Cf: its lines the bank cleared (flagged 'Y' by the cheque
+    ''' clearing entry, on le_cdt) between the dates, in branch Brcod, by clearing date, with the
+    ''' account on the other side; Table1 holds the cleared balance before FromDt (opb).
     ''' </summary>
     Public Function fvGetPASSBOOK(ByVal sConnStr As String, ByVal FromDt As String, ByVal ToDt As String, ByRef Brcod As String, ByVal Cf As String, ByVal Wusr As String, ByVal Wpwd As String) As DataSet
         Return GetDataSet(sConnStr, "select le_cdt, le_dt, le_vtyp, le_vn, le_chn, le_chdt, le_rn, particulars, le_tc, le_amt, na_nar from (" &
-            LedgerLines & "where a.ac_cod = @cod and (cast(@bc as text) = '' or l.le_bc = @bc) and l.le_cdt >= @f and l.le_cdt < @t + interval '1 day') b " &
+            LedgerLines & "where a.ac_cod = @cod and (cast(@bc as text) = '' or l.le_bc = @bc) " &
+            "and coalesce(l.le_flg, '') = 'Y' and l.le_cdt >= @f and l.le_cdt < @t + interval '1 day') b " &
             "order by le_cdt, le_dt, le_vtyp, le_vn, le_sn; " &
-            "select coalesce(sum(le_amt * le_trn), 0) as opb from ledger where le_cod = @cod and (cast(@bc as text) = '' or le_bc = @bc) and le_cdt < @f",
+            "select coalesce(sum(le_amt * le_trn), 0) as opb from ledger where le_cod = @cod and (cast(@bc as text) = '' or le_bc = @bc) " &
+            "and coalesce(le_flg, '') = 'Y' and le_cdt < @f",
             "cod", UCase(Trim(Cf)), "bc", UCase(Trim(Brcod)), "f", BookDate(FromDt), "t", BookDate(ToDt))
     End Function
 
-    ' The lines of a bank account not cleared as on @t (no clearing date, or a later one).
+    ' The lines of a bank account not cleared as on @t: not flagged 'Y' by the cheque clearing entry
+    ' (ChequeReal), or cleared (le_cdt) later.
     Private Const UnclearedLines As String = "select le_dt, le_vtyp, le_vn, le_sn, le_chn, le_chdt, le_rn, a.ac_cod, a.ac_nm, particulars, le_tc, " &
         "case when le_tc = '1' then le_amt else 0 end as debit, case when le_tc = '2' then le_amt else 0 end as credit, le_bc from (" &
         "select l.*, a.ac_cod, a.ac_nm, a.ac_untyp, coalesce(o.ac_nm, (select x.ac_nm from ledger y join acmas x on x.ac_id = y.le_acid " &
         "where y.le_vtyp = l.le_vtyp and y.le_vn = l.le_vn and y.le_tc <> l.le_tc order by y.le_sn limit 1)) as particulars " &
         "from ledger l join acmas a on a.ac_id = l.le_acid left join acmas o on o.ac_cod = nullif(l.le_opc, '') and o.ac_cod <> a.ac_cod) a " &
         "where (cast(@cod as text) = '' and a.ac_untyp = 'BA' or a.ac_cod = @cod) and (cast(@bc as text) = '' or le_bc = @bc) " &
-        "and le_dt < @t + interval '1 day' and (le_cdt is null or le_cdt >= @t + interval '1 day') and le_amt <> 0 "
+        "and le_dt < @t + interval '1 day' and not (coalesce(le_flg, '') = 'Y' and le_cdt < @t + interval '1 day') and le_amt <> 0 "
 
     ''' <summary>
     ''' The cheques of bank account Ct (every bank account when blank) not cleared as on ToDt, in
@@ -397,36 +400,16 @@ Partial Public Class DBService
     End Function
 
     ''' <summary>
-    ''' The lines of bank account Cod between the dates in branch Brcod for reconciliation, each
-    ''' with its id and clearing date: with Opt 0 only those not cleared as on dtt, else all.
+    ''' The bank reconciliation of bank account Ct as on ToDt in branch Brcod: its lines not cleared
+    ''' by the bank by then, with their sides; Table1 holds the balance as per the books (bookbal)
+    ''' and as per the bank (bankbal).
     ''' </summary>
-    Public Function fvGetBrsentry(ByVal sCons As String, ByVal dtf As String, ByVal dtt As String, ByVal Brcod As String, ByVal Cod As String, ByVal Opt As Integer, ByVal Wusr As String, ByVal Wpwd As String) As DataSet
-        Return GetDataSet(sCons, "select le_id, le_dt, le_vtyp, le_vn, le_chn, le_chdt, le_rn, particulars, " &
-            "case when le_tc = '1' then le_amt else 0 end as debit, case when le_tc = '2' then le_amt else 0 end as credit, le_cdt from (" &
-            LedgerLines &
-            "where a.ac_cod = @cod and (cast(@bc as text) = '' or l.le_bc = @bc) and l.le_dt >= @f and l.le_dt < @t + interval '1 day' " &
-            "and (@opt <> 0 or l.le_cdt is null or l.le_cdt >= @t + interval '1 day')) b order by le_dt, le_vtyp, le_vn, le_id",
-            "cod", UCase(Trim(Cod)), "bc", UCase(Trim(Brcod)), "f", BookDate(dtf), "t", BookDate(dtt), "opt", Opt)
-    End Function
-
-    ''' <summary>Sets (fLG "1") or clears the clearing date DT of ledger line ID.</summary>
-    Public Function fbUPD_BRSENT(ByVal DT As String, ByVal fLG As String, ByVal ID As Double, ByVal sCons As String, ByVal Wusr As String, ByVal Wpwd As String) As Boolean
-        Return Execute(sCons, "update ledger set le_cdt = case when @flg = '1' then cast(@dt as timestamp) end where le_id = @id",
-            "flg", Trim(fLG), "dt", If(Trim(fLG) = "1", BookDate(DT), Nothing), "id", CLng(ID)) > 0
-    End Function
-
-    ''' <summary>
-    ''' The balances of account acid (branch Brid, every branch when 0) as on ToDt: as per the books
-    ''' (bookbal), its uncleared debits and credits, and as per the bank (bankbal, the cleared lines).
-    ''' </summary>
-    Public Function GetBRSBAL(ByVal TS As String, ByVal ToDt As String, ByRef Brid As Double, ByVal acid As Double) As DataSet
-        Return GetDataSet(TS, "select coalesce(sum(le_amt * le_trn), 0) as bookbal, " &
-            "coalesce(sum(case when uncl and le_tc = '1' then le_amt end), 0) as uncleareddr, " &
-            "coalesce(sum(case when uncl and le_tc = '2' then le_amt end), 0) as unclearedcr, " &
-            "coalesce(sum(case when not uncl then le_amt * le_trn end), 0) as bankbal " &
-            "from (select le_amt, le_trn, le_tc, (le_cdt is null or le_cdt >= @t + interval '1 day') as uncl from ledger " &
-            "where le_acid = @acid and (@brid = 0 or le_brid = @brid) and le_dt < @t + interval '1 day') b",
-            "t", BookDate(ToDt), "acid", CLng(acid), "brid", CLng(Brid))
+    Public Function GetBRS(ByVal sConnStr As String, ByVal ToDt As String, ByRef Brcod As String, ByVal Ct As String) As DataSet
+        Return GetDataSet(sConnStr, UnclearedLines & "order by le_tc, le_dt, le_vtyp, le_vn; " &
+            "select coalesce(sum(le_amt * le_trn), 0) as bookbal, " &
+            "coalesce(sum(case when coalesce(le_flg, '') = 'Y' and le_cdt < @t + interval '1 day' then le_amt * le_trn end), 0) as bankbal " &
+            "from ledger where le_cod = @cod and (cast(@bc as text) = '' or le_bc = @bc) and le_dt < @t + interval '1 day'",
+            "cod", UCase(Trim(Ct)), "bc", UCase(Trim(Brcod)), "t", BookDate(ToDt))
     End Function
 
     ''' <summary>

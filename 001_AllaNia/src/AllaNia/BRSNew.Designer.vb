@@ -31,19 +31,11 @@ Partial Class BRSNew
         Me.lblbr = New System.Windows.Forms.Label()
         Me.txtBc = New System.Windows.Forms.TextBox()
         Me.LblBc = New System.Windows.Forms.Label()
-        Me.LblDtf = New System.Windows.Forms.Label()
-        Me.MskDtf = New System.Windows.Forms.DateTimePicker()
-        Me.Label2 = New System.Windows.Forms.Label()
+        Me.LblDtt = New System.Windows.Forms.Label()
         Me.MskDtt = New System.Windows.Forms.DateTimePicker()
         Me.LblCode = New System.Windows.Forms.Label()
         Me.TxtCode = New System.Windows.Forms.TextBox()
         Me.LblAcnm = New System.Windows.Forms.Label()
-        Me.ChkAll = New System.Windows.Forms.CheckBox()
-        Me.Label3 = New System.Windows.Forms.Label()
-        Me.LblBook = New System.Windows.Forms.Label()
-        Me.Label4 = New System.Windows.Forms.Label()
-        Me.LblBank = New System.Windows.Forms.Label()
-        Me.BtnSave = New System.Windows.Forms.Button()
         Me.BtnOk = New System.Windows.Forms.Button()
         Me.BtnPrint = New System.Windows.Forms.Button()
         Me.BtnClose = New System.Windows.Forms.Button()
@@ -75,6 +67,8 @@ Partial Class BRSNew
         Me.GridView1.DetailHeight = 227
         Me.GridView1.GridControl = Me.GridControl1
         Me.GridView1.Name = "GridView1"
+        Me.GridView1.OptionsBehavior.Editable = False
+        Me.GridView1.OptionsBehavior.ReadOnly = True
         Me.GridView1.OptionsView.ShowFooter = True
         '
         'DbService1
@@ -123,49 +117,27 @@ Partial Class BRSNew
         Me.LblBc.Size = New System.Drawing.Size(170, 20)
         Me.LblBc.TabIndex = 2
         '
-        'LblDtf
+        'LblDtt
         '
-        Me.LblDtf.AutoSize = True
-        Me.LblDtf.BackColor = System.Drawing.Color.Transparent
-        Me.LblDtf.Font = New System.Drawing.Font("Calibri", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblDtf.ForeColor = System.Drawing.Color.White
-        Me.LblDtf.Location = New System.Drawing.Point(410, 16)
-        Me.LblDtf.Name = "LblDtf"
-        Me.LblDtf.Size = New System.Drawing.Size(44, 19)
-        Me.LblDtf.TabIndex = 3
-        Me.LblDtf.Text = "From"
-        Me.LblDtf.TextAlign = System.Drawing.ContentAlignment.MiddleRight
-        '
-        'MskDtf
-        '
-        Me.MskDtf.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.MskDtf.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
-        Me.MskDtf.Location = New System.Drawing.Point(460, 12)
-        Me.MskDtf.Name = "MskDtf"
-        Me.MskDtf.Size = New System.Drawing.Size(110, 26)
-        Me.MskDtf.TabIndex = 4
-        '
-        'Label2
-        '
-        Me.Label2.AutoSize = True
-        Me.Label2.BackColor = System.Drawing.Color.Transparent
-        Me.Label2.Font = New System.Drawing.Font("Calibri", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label2.ForeColor = System.Drawing.Color.White
-        Me.Label2.Location = New System.Drawing.Point(576, 16)
-        Me.Label2.Name = "Label2"
-        Me.Label2.Size = New System.Drawing.Size(25, 19)
-        Me.Label2.TabIndex = 5
-        Me.Label2.Text = "To"
-        Me.Label2.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.LblDtt.AutoSize = True
+        Me.LblDtt.BackColor = System.Drawing.Color.Transparent
+        Me.LblDtt.Font = New System.Drawing.Font("Calibri", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LblDtt.ForeColor = System.Drawing.Color.White
+        Me.LblDtt.Location = New System.Drawing.Point(410, 16)
+        Me.LblDtt.Name = "LblDtt"
+        Me.LblDtt.Size = New System.Drawing.Size(50, 19)
+        Me.LblDtt.TabIndex = 3
+        Me.LblDtt.Text = "As On"
+        Me.LblDtt.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
         'MskDtt
         '
         Me.MskDtt.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.MskDtt.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
-        Me.MskDtt.Location = New System.Drawing.Point(607, 12)
+        Me.MskDtt.Location = New System.Drawing.Point(466, 12)
         Me.MskDtt.Name = "MskDtt"
         Me.MskDtt.Size = New System.Drawing.Size(110, 26)
-        Me.MskDtt.TabIndex = 6
+        Me.MskDtt.TabIndex = 4
         '
         'LblCode
         '
@@ -176,7 +148,7 @@ Partial Class BRSNew
         Me.LblCode.Location = New System.Drawing.Point(9, 50)
         Me.LblCode.Name = "LblCode"
         Me.LblCode.Size = New System.Drawing.Size(45, 19)
-        Me.LblCode.TabIndex = 7
+        Me.LblCode.TabIndex = 5
         Me.LblCode.Text = "Bank"
         Me.LblCode.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
@@ -187,7 +159,7 @@ Partial Class BRSNew
         Me.TxtCode.Location = New System.Drawing.Point(62, 47)
         Me.TxtCode.Name = "TxtCode"
         Me.TxtCode.Size = New System.Drawing.Size(90, 23)
-        Me.TxtCode.TabIndex = 8
+        Me.TxtCode.TabIndex = 6
         '
         'LblAcnm
         '
@@ -197,81 +169,7 @@ Partial Class BRSNew
         Me.LblAcnm.Location = New System.Drawing.Point(158, 48)
         Me.LblAcnm.Name = "LblAcnm"
         Me.LblAcnm.Size = New System.Drawing.Size(250, 20)
-        Me.LblAcnm.TabIndex = 9
-        '
-        'ChkAll
-        '
-        Me.ChkAll.AutoSize = True
-        Me.ChkAll.Font = New System.Drawing.Font("Calibri", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ChkAll.ForeColor = System.Drawing.Color.White
-        Me.ChkAll.Location = New System.Drawing.Point(420, 50)
-        Me.ChkAll.Name = "ChkAll"
-        Me.ChkAll.Size = New System.Drawing.Size(100, 19)
-        Me.ChkAll.TabIndex = 10
-        Me.ChkAll.Text = "All Entries"
-        Me.ChkAll.UseVisualStyleBackColor = True
-        '
-        'Label3
-        '
-        Me.Label3.AutoSize = True
-        Me.Label3.BackColor = System.Drawing.Color.Transparent
-        Me.Label3.Font = New System.Drawing.Font("Calibri", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label3.ForeColor = System.Drawing.Color.White
-        Me.Label3.Location = New System.Drawing.Point(530, 50)
-        Me.Label3.Name = "Label3"
-        Me.Label3.Size = New System.Drawing.Size(50, 19)
-        Me.Label3.TabIndex = 11
-        Me.Label3.Text = "Books"
-        Me.Label3.TextAlign = System.Drawing.ContentAlignment.MiddleRight
-        '
-        'LblBook
-        '
-        Me.LblBook.BackColor = System.Drawing.Color.AliceBlue
-        Me.LblBook.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.LblBook.Font = New System.Drawing.Font("Calibri", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblBook.Location = New System.Drawing.Point(585, 48)
-        Me.LblBook.Name = "LblBook"
-        Me.LblBook.Size = New System.Drawing.Size(120, 20)
-        Me.LblBook.TabIndex = 12
-        '
-        'Label4
-        '
-        Me.Label4.AutoSize = True
-        Me.Label4.BackColor = System.Drawing.Color.Transparent
-        Me.Label4.Font = New System.Drawing.Font("Calibri", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label4.ForeColor = System.Drawing.Color.White
-        Me.Label4.Location = New System.Drawing.Point(715, 50)
-        Me.Label4.Name = "Label4"
-        Me.Label4.Size = New System.Drawing.Size(45, 19)
-        Me.Label4.TabIndex = 13
-        Me.Label4.Text = "Bank"
-        Me.Label4.TextAlign = System.Drawing.ContentAlignment.MiddleRight
-        '
-        'LblBank
-        '
-        Me.LblBank.BackColor = System.Drawing.Color.AliceBlue
-        Me.LblBank.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.LblBank.Font = New System.Drawing.Font("Calibri", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblBank.Location = New System.Drawing.Point(765, 48)
-        Me.LblBank.Name = "LblBank"
-        Me.LblBank.Size = New System.Drawing.Size(120, 20)
-        Me.LblBank.TabIndex = 14
-        '
-        'BtnSave
-        '
-        Me.BtnSave.BackColor = System.Drawing.Color.FromArgb(CType(CType(55, Byte), Integer), CType(CType(152, Byte), Integer), CType(CType(221, Byte), Integer))
-        Me.BtnSave.FlatAppearance.BorderColor = System.Drawing.Color.White
-        Me.BtnSave.FlatAppearance.MouseDownBackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(128, Byte), Integer), CType(CType(0, Byte), Integer))
-        Me.BtnSave.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Red
-        Me.BtnSave.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.BtnSave.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.BtnSave.ForeColor = System.Drawing.Color.White
-        Me.BtnSave.Location = New System.Drawing.Point(915, 11)
-        Me.BtnSave.Name = "BtnSave"
-        Me.BtnSave.Size = New System.Drawing.Size(61, 31)
-        Me.BtnSave.TabIndex = 15
-        Me.BtnSave.Text = "Save"
-        Me.BtnSave.UseVisualStyleBackColor = False
+        Me.LblAcnm.TabIndex = 7
         '
         'BtnOk
         '
@@ -285,7 +183,7 @@ Partial Class BRSNew
         Me.BtnOk.Location = New System.Drawing.Point(982, 11)
         Me.BtnOk.Name = "BtnOk"
         Me.BtnOk.Size = New System.Drawing.Size(61, 31)
-        Me.BtnOk.TabIndex = 16
+        Me.BtnOk.TabIndex = 8
         Me.BtnOk.Text = "Show"
         Me.BtnOk.UseVisualStyleBackColor = False
         '
@@ -301,7 +199,7 @@ Partial Class BRSNew
         Me.BtnPrint.Location = New System.Drawing.Point(1049, 11)
         Me.BtnPrint.Name = "BtnPrint"
         Me.BtnPrint.Size = New System.Drawing.Size(61, 31)
-        Me.BtnPrint.TabIndex = 17
+        Me.BtnPrint.TabIndex = 9
         Me.BtnPrint.Text = "Print"
         Me.BtnPrint.UseVisualStyleBackColor = False
         '
@@ -317,7 +215,7 @@ Partial Class BRSNew
         Me.BtnClose.Location = New System.Drawing.Point(1116, 11)
         Me.BtnClose.Name = "BtnClose"
         Me.BtnClose.Size = New System.Drawing.Size(61, 31)
-        Me.BtnClose.TabIndex = 18
+        Me.BtnClose.TabIndex = 10
         Me.BtnClose.Text = "Close"
         Me.BtnClose.UseVisualStyleBackColor = False
         '
@@ -330,7 +228,7 @@ Partial Class BRSNew
         Me.Label1.Location = New System.Drawing.Point(982, 50)
         Me.Label1.Name = "Label1"
         Me.Label1.Size = New System.Drawing.Size(48, 19)
-        Me.Label1.TabIndex = 19
+        Me.Label1.TabIndex = 11
         Me.Label1.Text = "Export"
         Me.Label1.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
@@ -343,7 +241,7 @@ Partial Class BRSNew
         Me.CmbExport.Location = New System.Drawing.Point(1040, 50)
         Me.CmbExport.Name = "CmbExport"
         Me.CmbExport.Size = New System.Drawing.Size(103, 21)
-        Me.CmbExport.TabIndex = 20
+        Me.CmbExport.TabIndex = 12
         '
         'PrintingSystem1
         '
@@ -358,19 +256,11 @@ Partial Class BRSNew
         Me.Controls.Add(Me.lblbr)
         Me.Controls.Add(Me.txtBc)
         Me.Controls.Add(Me.LblBc)
-        Me.Controls.Add(Me.LblDtf)
-        Me.Controls.Add(Me.MskDtf)
-        Me.Controls.Add(Me.Label2)
+        Me.Controls.Add(Me.LblDtt)
         Me.Controls.Add(Me.MskDtt)
         Me.Controls.Add(Me.LblCode)
         Me.Controls.Add(Me.TxtCode)
         Me.Controls.Add(Me.LblAcnm)
-        Me.Controls.Add(Me.ChkAll)
-        Me.Controls.Add(Me.Label3)
-        Me.Controls.Add(Me.LblBook)
-        Me.Controls.Add(Me.Label4)
-        Me.Controls.Add(Me.LblBank)
-        Me.Controls.Add(Me.BtnSave)
         Me.Controls.Add(Me.BtnOk)
         Me.Controls.Add(Me.BtnPrint)
         Me.Controls.Add(Me.BtnClose)
@@ -397,19 +287,11 @@ Partial Class BRSNew
     Friend WithEvents lblbr As Label
     Friend WithEvents txtBc As TextBox
     Friend WithEvents LblBc As Label
-    Friend WithEvents LblDtf As Label
-    Friend WithEvents MskDtf As DateTimePicker
-    Friend WithEvents Label2 As Label
+    Friend WithEvents LblDtt As Label
     Friend WithEvents MskDtt As DateTimePicker
     Friend WithEvents LblCode As Label
     Friend WithEvents TxtCode As TextBox
     Friend WithEvents LblAcnm As Label
-    Friend WithEvents ChkAll As CheckBox
-    Friend WithEvents Label3 As Label
-    Friend WithEvents LblBook As Label
-    Friend WithEvents Label4 As Label
-    Friend WithEvents LblBank As Label
-    Friend WithEvents BtnSave As Button
     Friend WithEvents BtnOk As Button
     Friend WithEvents BtnPrint As Button
     Friend WithEvents BtnClose As Button

@@ -4,10 +4,10 @@ Imports DevExpress.XtraGrid.Views.Base
 
 Namespace allaNia
 ''' <summary>
-''' Bank Reconciliation (Reports): the entries of a bank account between two dates (those not
-''' cleared by the to-date, or all of them with All Entries ticked), whose Cleared column takes the
-''' date the bank cleared each (dd/MM/yyyy; blank when it has not); Save stores the dates, and the
-''' balances as per the books and as per the bank on the to-date are shown.
+''' Bank Reconciliation Report (Reports): the balance of a bank account as per the books on a
+''' date, the cheques issued and not yet presented added, the cheques deposited and not yet
+''' credited taken off, giving the balance as per the bank (the entries the cheque clearing
+''' entry marked cleared by then).
 ''' </summary>
 Public Class BRSNew
     Dim Brdata As New ClassBrmas
@@ -16,8 +16,6 @@ Public Class BRSNew
     Dim AcdataFn As New ClassAcmasFn
     Dim M_Dt As New DataTable
     Dim Crow As Integer
-    Dim Brsdata As New ClassBrsEntry
-    Dim BrsdataFn As New ClassBrsEntryFn
 
     Private Sub BRSNew_Activated(sender As Object, e As EventArgs) Handles MyBase.Activated
         Me.WindowState = FormWindowState.Maximized
@@ -42,7 +40,6 @@ Public Class BRSNew
         GridControl1.Width = Panel1.Width
         GridControl1.Height = Panel1.Height
         DbService1.Url = m_URL
-        MskDtf.Value = m_Sysc.AcStartDate
         MskDtt.Value = Date.Today
         txtBc.Text = m_DefaultBranch
         LblBc.Text = ""
@@ -102,101 +99,67 @@ Public Class BRSNew
     End Sub
 
     Private Sub Load_Details()
-        Dim Dt As New DataTable
+        Dim Ds As New DataSet
         Dim Dr As DataRow
-        Dim Cleared As String
+        Dim Bookbal, Bankbal, Tiss, Tdep As Double
         GridView1.Columns.Clear()
         GridControl1.DataSource = Nothing
-        LblBook.Text = ""
-        LblBank.Text = ""
         If Len(Trim(TxtCode.Text)) = 0 Then
             MsgBox("Enter the bank account")
             TxtCode.Focus()
             Exit Sub
         End If
-        AcdataFn.GetAcmas(Trim(TxtCode.Text), Acdata, DbService1)
-        If Acdata.AcExists = False Then Exit Sub
         M_Dt = New DataTable
         M_Dt.Columns.Add(New DataColumn("Date", GetType(String)))
         M_Dt.Columns.Add(New DataColumn("VouNo", GetType(String)))
         M_Dt.Columns.Add(New DataColumn("Particulars", GetType(String)))
         M_Dt.Columns.Add(New DataColumn("ChequeNo", GetType(String)))
-        M_Dt.Columns.Add(New DataColumn("Debit", GetType(Double)))
-        M_Dt.Columns.Add(New DataColumn("Credit", GetType(Double)))
-        M_Dt.Columns.Add(New DataColumn("Cleared", GetType(String)))
-        M_Dt.Columns.Add(New DataColumn("s_cdt", GetType(String)))
-        M_Dt.Columns.Add(New DataColumn("s_id", GetType(Double)))
-        ' Opt 1 lists every entry of the period, 0 only those not cleared by the to-date.
-        BrsdataFn.Getbrs(Trim(TxtCode.Text), Format(MskDtf.Value, "yyyy-MM-dd"), Format(MskDtt.Value, "yyyy-MM-dd"), Trim(txtBc.Text), IIf(ChkAll.Checked, 1, 0), Brsdata, Dt, DbService1)
-        For Each Dr In Dt.Rows
-            ' s_cdt keeps the clearing date as read, so Save writes only the rows whose date changed.
-            Cleared = IIf(IsDBNull(Dr("le_cdt")), "", Format(Rnulld(Dr("le_cdt")), "dd/MM/yyyy"))
+        M_Dt.Columns.Add(New DataColumn("ChequeDate", GetType(String)))
+        M_Dt.Columns.Add(New DataColumn("Amount", GetType(Double)))
+        M_Dt.Columns.Add(New DataColumn("Balance", GetType(Double)))
+        M_Dt.Columns.Add(New DataColumn("s_flg", GetType(String)))
+        Ds = DbService1.GetBRS(m_Constring, Format(MskDtt.Value, "yyyy-MM-dd"), Trim(txtBc.Text), Trim(TxtCode.Text))
+        ' The second table holds the balances as per the books and as per the bank.
+        If Ds.Tables.Count > 1 Then
+            If Ds.Tables(1).Rows.Count > 0 Then
+                Bookbal = rnull(Ds.Tables(1).Rows(0)("bookbal"))
+                Bankbal = rnull(Ds.Tables(1).Rows(0)("bankbal"))
+            End If
+        End If
+        M_Dt.Rows.Add("", "", "Balance as per Books", "", "", 0, Val(TransformN(Bookbal, 15, m_IDecpos, True, "")), "*")
+        ' Credits in the books not yet presented at the bank are added back; debits not yet
+        ' credited by the bank are taken off.
+        M_Dt.Rows.Add("", "", "Add: Cheques issued but not presented", "", "", 0, 0, "*")
+        For Each Dr In Ds.Tables(0).Select("le_tc = '2'")
+            Tiss = Tiss + rnull(Dr("credit"))
             M_Dt.Rows.Add(Format(Rnulld(Dr("le_dt")), "dd/MM/yyyy"), RnullS(Dr("le_vtyp")) & " " & RnullS(Dr("le_vn")), Proper(RnullS(Dr("particulars"))),
-                          RnullS(Dr("le_chn")), Val(TransformN(rnull(Dr("debit")), 15, m_IDecpos, True, "")), Val(TransformN(rnull(Dr("credit")), 15, m_IDecpos, True, "")),
-                          Cleared, Cleared, rnull(Dr("le_id")))
+                          RnullS(Dr("le_chn")), IIf(IsDBNull(Dr("le_chdt")), "", Format(Rnulld(Dr("le_chdt")), "dd/MM/yyyy")),
+                          Val(TransformN(rnull(Dr("credit")), 15, m_IDecpos, True, "")), 0, "")
         Next
+        M_Dt.Rows.Add("", "", "Less: Cheques deposited but not cleared", "", "", 0, Val(TransformN(Tiss, 15, m_IDecpos, True, "")), "*")
+        For Each Dr In Ds.Tables(0).Select("le_tc = '1'")
+            Tdep = Tdep + rnull(Dr("debit"))
+            M_Dt.Rows.Add(Format(Rnulld(Dr("le_dt")), "dd/MM/yyyy"), RnullS(Dr("le_vtyp")) & " " & RnullS(Dr("le_vn")), Proper(RnullS(Dr("particulars"))),
+                          RnullS(Dr("le_chn")), IIf(IsDBNull(Dr("le_chdt")), "", Format(Rnulld(Dr("le_chdt")), "dd/MM/yyyy")),
+                          Val(TransformN(rnull(Dr("debit")), 15, m_IDecpos, True, "")), 0, "")
+        Next
+        M_Dt.Rows.Add("", "", "", "", "", 0, Val(TransformN(Tdep, 15, m_IDecpos, True, "")), "*")
+        ' The bank's figure is that of the cleared entries: the books' balance with the issued
+        ' cheques added and the deposited ones taken off.
+        M_Dt.Rows.Add("", "", "Balance as per Bank", "", "", 0, Val(TransformN(Bankbal, 15, m_IDecpos, True, "")), "*")
         GridControl1.DataSource = M_Dt
         Try
-            For Each Cnm As String In New String() {"Debit", "Credit"}
+            For Each Cnm As String In New String() {"Amount", "Balance"}
                 GridView1.Columns(Cnm).DisplayFormat.FormatType = DevExpress.Utils.FormatType.Numeric
                 GridView1.Columns(Cnm).DisplayFormat.FormatString = "N" & Trim(Str(m_IDecpos))
                 GridView1.Columns(Cnm).AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Far
                 GridView1.Columns(Cnm).AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Far
             Next
-            For Each Cnm As String In New String() {"Date", "VouNo", "Particulars", "ChequeNo", "Debit", "Credit"}
-                GridView1.Columns(Cnm).OptionsColumn.AllowEdit = False
-            Next
-            GridView1.Columns("Particulars").Width = 220
-            GridView1.Columns("s_cdt").Visible = False
-            GridView1.Columns("s_id").Visible = False
+            GridView1.Columns("Particulars").Width = 250
+            GridView1.Columns("s_flg").Visible = False
         Catch ex As Exception
         End Try
-        Show_Balance()
         GridView1.Focus()
-    End Sub
-
-    ''' <summary>
-    ''' The balances of the account on the to-date as per the books and as per the bank (its cleared
-    ''' entries), in the branch of the branch box (every branch when blank).
-    ''' </summary>
-    Private Sub Show_Balance()
-        Dim Bdt As New DataTable
-        Dim Brid As Double = 0
-        If Len(Trim(txtBc.Text)) <> 0 Then
-            BrdataFn.GetBrmas(Trim(txtBc.Text), Brdata, DbService1)
-            Brid = Brdata.Brid
-        End If
-        BrsdataFn.GetbrsBAL(Acdata.Acid, Format(MskDtt.Value, "yyyy-MM-dd"), Brid, Bdt, DbService1)
-        If Bdt.Rows.Count = 0 Then Exit Sub
-        LblBook.Text = Trim(TransformN(Math.Abs(rnull(Bdt.Rows(0)("bookbal"))), 15, m_IDecpos, False, "")) & IIf(rnull(Bdt.Rows(0)("bookbal")) < 0, " Cr", " Dr")
-        LblBank.Text = Trim(TransformN(Math.Abs(rnull(Bdt.Rows(0)("bankbal"))), 15, m_IDecpos, False, "")) & IIf(rnull(Bdt.Rows(0)("bankbal")) < 0, " Cr", " Dr")
-    End Sub
-
-    Private Sub BtnSave_Click(sender As Object, e As EventArgs) Handles BtnSave.Click
-        Dim Dr As DataRow
-        Dim Cleared As String
-        Dim Cdt As Date
-        If M_Dt.Columns.Contains("s_id") = False Then Exit Sub
-        ' A date that isn't dd/MM/yyyy is refused before anything is written.
-        For Each Dr In M_Dt.Rows
-            Cleared = Trim(RnullS(Dr("Cleared")))
-            If Cleared <> "" And Date.TryParseExact(Cleared, "dd/MM/yyyy", Nothing, Globalization.DateTimeStyles.None, Cdt) = False Then
-                MsgBox("Invalid date " & Cleared)
-                Exit Sub
-            End If
-        Next
-        For Each Dr In M_Dt.Rows
-            Cleared = Trim(RnullS(Dr("Cleared")))
-            If Cleared = Trim(RnullS(Dr("s_cdt"))) Then Continue For
-            ' Flag "1" sets the clearing date; "0" takes it off.
-            If Cleared = "" Then
-                BrsdataFn.AddBrs("", "0", rnull(Dr("s_id")), DbService1)
-            Else
-                Date.TryParseExact(Cleared, "dd/MM/yyyy", Nothing, Globalization.DateTimeStyles.None, Cdt)
-                BrsdataFn.AddBrs(Format(Cdt, "yyyy-MM-dd"), "1", rnull(Dr("s_id")), DbService1)
-            End If
-        Next
-        Load_Details()
     End Sub
 
     Private Sub BtnOk_Click(sender As Object, e As EventArgs) Handles BtnOk.Click
