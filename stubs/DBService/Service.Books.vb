@@ -313,6 +313,20 @@ Partial Public Class DBService
         Return Outstanding(sConnStr, ToDt, Brcod, COD, ofrom, Receivable(COD), "", MRep, Gcod)
     End Function
 
+    ''' <summary>
+    ''' The post-dated cheques received (PDC in: 'PI', 'PX', '65') from account COD (every customer
+    ''' when blank) up to ToDt, in the branches Brcod, whose cheque dates are still to come on ToDt;
+    ''' the subreport of the account statement.
+    ''' </summary>
+    Public Function GetOUTPDC(ByVal sConnStr As String, ByVal ToDt As String, ByVal Brcod As String, ByVal COD As String, ByVal ofrom As String, ByVal WsName As String, ByVal WsPwd As String) As DataSet
+        Return GetDataSet(sConnStr, "select ac_cod, ac_nm, ac_pl, le_vtyp, le_vn, le_dt, le_chn, le_chdt, le_rn, le_amt, le_bc as lebc " &
+            "from ledger join acmas on ac_id = le_acid where le_vtyp in ('PI', 'PX', '65') and le_tc = '2' " &
+            "and (cast(@cod as text) = '' and ac_untyp = 'SD' or ac_cod = @cod) " &
+            "and (cast(@bcs as citext[]) is null or le_bc = any(cast(@bcs as citext[]))) " &
+            "and le_dt < @t + interval '1 day' and le_chdt >= @t + interval '1 day' order by ac_cod, le_chdt, le_vn",
+            "cod", UCase(Trim(COD)), "bcs", BranchCodes(Brcod), "t", BookDate(ToDt))
+    End Function
+
     ''' <summary>The suppliers' outstanding (the payables).</summary>
     Public Function fvGetAcpay(ByVal sConnStr As String, ByVal ToDt As String, ByVal Brcod As String, ByVal COD As String, ByVal ofrom As String) As DataSet
         Return Outstanding(sConnStr, ToDt, Brcod, COD, ofrom, New String() {"SC"}, "", 0, "")
