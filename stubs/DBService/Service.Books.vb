@@ -1,6 +1,7 @@
 ' Stand-in for the DBService web service: the web methods of the account books (ledgers, day book,
-' outstanding, payment and unadjusted statements, saved report layouts), which read the ledger, nar
-' and col tables of sql/accounts.vouchers.sql and the reportformat table of sql/accounts.books.sql.
+' outstanding, payment, collection and unadjusted statements, bank pass book and reconciliation,
+' transaction lists, interest, saved report layouts), which read the ledger, nar and col tables of
+' sql/accounts.vouchers.sql and keep the layouts in the reportformat table of sql/accounts.books.sql.
 Imports System.Globalization
 Imports System.Xml
 Imports Npgsql
@@ -8,7 +9,8 @@ Imports Npgsql
 Namespace allaNia.DBService
 Partial Public Class DBService
 
-    ' Adjustment postings of discounts, which the books show with their vouchers' own lines.
+    ' The postings of the discounts allowed in bill-wise adjustments: the outstanding and the
+    ' statements leave them out, as the adjustments (col) already hold them.
     Private Const DiscountTypes As String = "('RD', 'PD', 'JD', 'SD', 'TD', 'Cd')"
 
     ''' <summary>
