@@ -146,7 +146,31 @@ Partial Public Class DBService
     End Function
 
     Public Function fvGetLEDGERNEW(ByVal C As String, ByVal FromDt As String, ByVal ToDt As String, ByRef Brcod As String, ByVal Cf As String, ByVal Ct As String, ByVal sort As String) As DataSet
-        Return LedgerBook(C, FromDt, ToDt, Brcod, Cf, Ct, 0)
+        Dim Ds As DataSet = LedgerBook(C, FromDt, ToDt, Brcod, Cf, Ct, 0)
+        ' The ledger is kept for fvGetLEDGERCRY, which the printed ledger calls next.
+        Using Cn As NpgsqlConnection = Connect(C)
+            Using Tr As NpgsqlTransaction = Cn.BeginTransaction()
+                Run(Cn, "delete from rptledger")
+                Dim Sn As Integer = 0
+                For Each R As DataRow In Ds.Tables(0).Rows
+                    Sn += 1
+                    Dim Pars As New List(Of Object) From {"sn", Sn}
+                    For i As Integer = 0 To Ds.Tables(0).Columns.Count - 1
+                        Pars.Add("c" & i)
+                        Pars.Add(R(i))
+                    Next
+                    Run(Cn, "insert into rptledger values (@sn, @c0, @c1, @c2, @c3, @c4, @c5, @c6, @c7, @c8, @c9, @c10, @c11, @c12, @c13, @c14, @c15, @c16, @c17, @c18)", Pars.ToArray())
+                Next
+                Tr.Commit()
+            End Using
+        End Using
+        Return Ds
+    End Function
+
+    ''' <summary>The ledger fvGetLEDGERNEW last gave, for the printed ledger.</summary>
+    Public Function fvGetLEDGERCRY(ByVal sConnStr As String, ByVal Wname As String, ByVal pwd As String) As DataSet
+        Return GetDataSet(sConnStr, "select ""Date"", ""VouNo"", ""Particulars"", ""Debit"", ""Credit"", ""Balance"", ""ChequeNo"", ""RefNo"", ""Narration"", " &
+            """Remark"", ""Description"", ""Branch"", ""BrCode"", ""Achead"", ""UNTYP"", s_flg, s_slno, s_vtyp, s_vou from rptledger order by rl_sn")
     End Function
 
     ''' <summary>
@@ -327,6 +351,12 @@ Partial Public Class DBService
             "and (cast(@bcs as citext[]) is null or le_bc = any(cast(@bcs as citext[]))) " &
             "and le_dt < @t + interval '1 day' and le_chdt >= @t + interval '1 day' order by ac_cod, le_chdt, le_vn",
             "cod", UCase(Trim(COD)), "bcs", BranchCodes(Brcod), "t", BookDate(ToDt))
+    End Function
+
+    ''' <summary>The accounts of type UNTYP (or the account ACCOD) with their mail addresses.</summary>
+    Public Function fvGetUNTYP(ByVal TC As String, ByVal UNTYP As String, ByVal ACCOD As String) As DataSet
+        Return GetDataSet(TC, "select ac_cod as ""AC_COD"", ac_nm, ac_pl, ad_mail as ""AD_MAIL"" from acmas left join acaddress on ad_acid = ac_id " &
+            "where (cast(@cod as text) = '' and ac_untyp = @untyp or ac_cod = @cod) order by ac_cod", "untyp", Trim(UNTYP), "cod", UCase(Trim(ACCOD)))
     End Function
 
     ''' <summary>The suppliers' outstanding (the payables).</summary>

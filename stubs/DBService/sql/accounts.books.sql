@@ -15,3 +15,12 @@ create table reportformat (
     rf_width int
 );
 create index reportformat_name on reportformat (rf_typ, rf_name);
+
+-- The ledger that fvGetLEDGERNEW last gave, kept for fvGetLEDGERCRY to read back for the printed
+-- ledger (Ledger.vb calls the two in turn), one row per line in order rl_sn.
+create table rptledger (
+    rl_sn int,
+    "Date" citext, "VouNo" citext, "Particulars" citext, "Debit" float8, "Credit" float8, "Balance" citext,
+    "ChequeNo" citext, "RefNo" citext, "Narration" citext, "Remark" citext, "Description" citext, "Branch" citext,
+    "BrCode" citext, "Achead" citext, "UNTYP" citext, s_flg citext, s_slno citext, s_vtyp citext, s_vou citext
+);
