@@ -251,7 +251,7 @@ Partial Public Class DBService
     Public Function fvGetStomas(ByVal sCons As String, ByVal sCode As String, ByRef RsDet As DataSet, ByVal wusr As String, ByVal wpwd As String) As DataSet
         Return GetDataSet(sCons, "select st_id, st_cod, st_pmid, st_brcod, st_god, st_qty, st_prt, st_nrt, st_srt, st_crt, st_wrt, st_mrp, " &
             "st_tps, st_ptax, st_fq, st_repl, st_rqty, st_rn, to_char(st_bdt, 'DD/MM/YYYY') as st_bdt, to_char(st_dt, 'DD/MM/YYYY') as st_dt, " &
-            "st_sup, ac_nm as su_nm, st_flg, st_sho, st_barcode, st_mbarcode, st_vn, st_exp, st_bn " &
+            "st_sup, ac_nm as su_nm, st_flg, st_sho, st_barcode, st_mbarcode, st_vn, st_exp, st_bn, st_brcod as ""BRANCH"" " &
             "from stomas left join acmas on ac_id = st_suid where st_cod = @code order by st_id", "code", Trim(sCode))
     End Function
 
