@@ -652,5 +652,17 @@ Partial Public Class DBService
             "and cast(@dt as text)::timestamp between rt_dtf and rt_dtt order by rt_id desc limit 1), 0) as rt_rate from promas where pm_cod = @code",
             "code", Trim(pmcod), "cus", Trim(Code), "dt", Replace(Trim(dt), "/", "-"))
     End Function
+
+    ''' <summary>The pack barcode of that code (cb_pmcode, cb_pack, cb_uom, cb_rate, cb_wrt); an empty table when there is none.</summary>
+    Public Function fvGetBarcodedet(ByVal sCons As String, ByVal Code As String) As DataSet
+        Return GetDataSet(sCons, "select cb_barcode, cb_pmcode, cb_pack, cb_uom, cb_rate, cb_wrt from cbarcode where cb_barcode = @code",
+            "code", Trim(Code))
+    End Function
+
+    ''' <summary>A product's pack barcodes as the POS chooser reads them (Barcode, Packing, UOM, rate, slno, Whrate).</summary>
+    Public Function fvGetBarcodesall(ByVal sCons As String, ByVal sCode As String) As DataSet
+        Return GetDataSet(sCons, "select cb_barcode as ""Barcode"", cb_pack as ""Packing"", cb_uom as ""UOM"", cb_rate as ""rate"", " &
+            "cb_id as ""slno"", cb_wrt as ""Whrate"" from cbarcode where cb_pmcode = @code order by cb_id", "code", Trim(sCode))
+    End Function
 End Class
 End Namespace
