@@ -35,7 +35,6 @@ Partial Public Class ProctMaster
         dt.Columns.Add(New DataColumn("st_mbarcode", GetType(String)))
         dt.Columns.Add(New DataColumn("GRN", GetType(String)))
 
-        dgvstock.DataSource = dt
         Dim marg As Double
         Dim cdis As Double
         ' DtStock is refilled for the product code currently in TxtCode, so the code must be set

@@ -443,7 +443,6 @@ Public Class RackNRate
         StockTable.Columns.Add(New DataColumn("st_barcode", GetType(String)))
         StockTable.Columns.Add(New DataColumn("st_mbarcode", GetType(String)))
         StockTable.Columns.Add(New DataColumn("GRN", GetType(String)))
-        dgvstock.DataSource = StockTable
         Dim cmar As Double
         Dim cdisc As Double
         ' DtStock may hold batches of any branch; the loop below filters them.
