@@ -251,7 +251,7 @@ Partial Public Class DBService
     Public Function fvGetStomas(ByVal sCons As String, ByVal sCode As String, ByRef RsDet As DataSet, ByVal wusr As String, ByVal wpwd As String) As DataSet
         Return GetDataSet(sCons, "select st_id, st_cod, st_pmid, st_brcod, st_god, st_qty, st_prt, st_nrt, st_srt, st_crt, st_wrt, st_mrp, " &
             "st_tps, st_ptax, st_fq, st_repl, st_rqty, st_rn, to_char(st_bdt, 'DD/MM/YYYY') as st_bdt, to_char(st_dt, 'DD/MM/YYYY') as st_dt, " &
-            "st_sup, ac_nm as su_nm, st_flg, st_sho, st_barcode, st_mbarcode, st_vn, st_exp, st_bn " &
+            "st_sup, ac_nm as su_nm, st_flg, st_sho, st_barcode, st_mbarcode, st_vn, st_exp, st_bn, st_brcod as ""BRANCH"" " &
             "from stomas left join acmas on ac_id = st_suid where st_cod = @code order by st_id", "code", Trim(sCode))
     End Function
 
@@ -651,6 +651,18 @@ Partial Public Class DBService
         Return GetDataSet(sCons, "select promas.*, coalesce((select rt_rate from rtcont where rt_pmcod = pm_cod and rt_accod = @cus " &
             "and cast(@dt as text)::timestamp between rt_dtf and rt_dtt order by rt_id desc limit 1), 0) as rt_rate from promas where pm_cod = @code",
             "code", Trim(pmcod), "cus", Trim(Code), "dt", Replace(Trim(dt), "/", "-"))
+    End Function
+
+    ''' <summary>The pack barcode of that code (cb_pmcode, cb_pack, cb_uom, cb_rate, cb_wrt); an empty table when there is none.</summary>
+    Public Function fvGetBarcodedet(ByVal sCons As String, ByVal Code As String) As DataSet
+        Return GetDataSet(sCons, "select cb_barcode, cb_pmcode, cb_pack, cb_uom, cb_rate, cb_wrt from cbarcode where cb_barcode = @code",
+            "code", Trim(Code))
+    End Function
+
+    ''' <summary>A product's pack barcodes as the POS chooser reads them (Barcode, Packing, UOM, rate, slno, Whrate).</summary>
+    Public Function fvGetBarcodesall(ByVal sCons As String, ByVal sCode As String) As DataSet
+        Return GetDataSet(sCons, "select cb_barcode as ""Barcode"", cb_pack as ""Packing"", cb_uom as ""UOM"", cb_rate as ""rate"", " &
+            "cb_id as ""slno"", cb_wrt as ""Whrate"" from cbarcode where cb_pmcode = @code order by cb_id", "code", Trim(sCode))
     End Function
 End Class
 End Namespace
