@@ -146,6 +146,8 @@ Public Class ChequeReal
                             Not IsDBNull(r("le_cdt")),
                             IIf(IsDBNull(r("le_cdt")), DBNull.Value, r("le_cdt")))
             Next
+            ' Rows are marked unchanged, so Save writes only those the user then changes.
+            Dt.AcceptChanges()
             DgvChq.DataSource = Dt
             With DgvChq
                 .EnableHeadersVisualStyles = False
