@@ -57,9 +57,13 @@ Partial Public Class DBService
         End Try
     End Function
 
-    ''' <summary>Deletes the account of that code; 1 when it was deleted, 0 when there was none.</summary>
+    ''' <summary>Deletes the account of that code unless ledger lines name it; 1 when they do (AccMas then says "Transaction Exist"), else 0.</summary>
     Public Function fiDeleteAcmas(ByVal sCons As String, ByVal sCode As String) As Short
-        Return CShort(Execute(sCons, "delete from acmas where ac_cod = @code", "code", Trim(sCode)))
+        Using Cn As NpgsqlConnection = Connect(sCons)
+            If Used(Cn, "ledger", "le_cod", Trim(sCode)) Then Return 1
+            Run(Cn, "delete from acmas where ac_cod = @code", "code", Trim(sCode))
+            Return 0
+        End Using
     End Function
 
     ''' <summary>The group of that code; an empty table when there is none.</summary>

@@ -604,7 +604,8 @@ L0:
         lngLen = MAX_COMPUTERNAME_LENGTH
         'Set CompName's buffer to MAX_COMPUTERNAME_LENGTH's size,
         CompName = Space$(CInt(MAX_COMPUTERNAME_LENGTH))
-        GetComputerName(CompName, lngLen)
+        ' kernel32's GetComputerName can't be had outside Windows: the framework gives the same name.
+        CompName = Environment.MachineName : lngLen = Len(CompName)
         RetVal = Left$(CompName, CInt(lngLen))
         RetVal = Trim$(CStr(RetVal))
         'Add Mac address to Computer name 
@@ -884,9 +885,9 @@ L0:
         Try
             Dim url As String
             If stat = "fr" Then
-                url = "https://translate.googleapis.com/translate_a/single?client=gtx&sl=en&tl=" & stat & "&dt=t&q=" & Trim(Text)
+                url = My.Settings.TranslateHost & "/translate_a/single?client=gtx&sl=en&tl=" & stat & "&dt=t&q=" & Trim(Text)
             Else
-                url = "http://www.google.com/transliterate/indic?tlqt=1&langpair=en|" & stat & "&text=" & Trim(Text)
+                url = My.Settings.TransliterateHost & "/transliterate/indic?tlqt=1&langpair=en|" & stat & "&text=" & Trim(Text)
             End If
             request = HttpWebRequest.Create(url)
             response = Nothing
