@@ -24,9 +24,6 @@ Partial Class ReVoucher
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
-        Dim ChartArea9 As System.Windows.Forms.DataVisualization.Charting.ChartArea = New System.Windows.Forms.DataVisualization.Charting.ChartArea()
-        Dim Legend9 As System.Windows.Forms.DataVisualization.Charting.Legend = New System.Windows.Forms.DataVisualization.Charting.Legend()
-        Dim Series9 As System.Windows.Forms.DataVisualization.Charting.Series = New System.Windows.Forms.DataVisualization.Charting.Series()
         Me.Label1 = New System.Windows.Forms.Label()
         Me.Label2 = New System.Windows.Forms.Label()
         Me.Txtvou = New System.Windows.Forms.TextBox()
@@ -37,8 +34,6 @@ Partial Class ReVoucher
         Me.NumUpdown = New System.Windows.Forms.NumericUpDown()
         Me.LblDrtotal = New System.Windows.Forms.TextBox()
         Me.KtFlex1 = New AxProject1.AxKtFlex()
-        Me.Chkchart = New System.Windows.Forms.CheckBox()
-        Me.Chart = New System.Windows.Forms.DataVisualization.Charting.Chart()
         Me.Frasave = New System.Windows.Forms.Panel()
         Me.CmdExit = New System.Windows.Forms.Button()
         Me.CmdSave = New System.Windows.Forms.Button()
@@ -61,7 +56,6 @@ Partial Class ReVoucher
         Me.Framain.SuspendLayout()
         CType(Me.NumUpdown, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.KtFlex1, System.ComponentModel.ISupportInitialize).BeginInit()
-        CType(Me.Chart, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.Frasave.SuspendLayout()
         CType(Me.ErrMsg, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.PnlHeader.SuspendLayout()
@@ -141,8 +135,6 @@ Partial Class ReVoucher
         Me.Framain.Controls.Add(Me.NumUpdown)
         Me.Framain.Controls.Add(Me.LblDrtotal)
         Me.Framain.Controls.Add(Me.KtFlex1)
-        Me.Framain.Controls.Add(Me.Chkchart)
-        Me.Framain.Controls.Add(Me.Chart)
         Me.Framain.Controls.Add(Me.Frasave)
         Me.Framain.Controls.Add(Me.LblError)
         Me.Framain.Controls.Add(Me.LblBr)
@@ -189,34 +181,6 @@ Partial Class ReVoucher
         Me.KtFlex1.Name = "KtFlex1"
         Me.KtFlex1.Size = New System.Drawing.Size(1016, 255)
         Me.KtFlex1.TabIndex = 30
-        '
-        'Chkchart
-        '
-        Me.Chkchart.AutoSize = True
-        Me.Chkchart.Checked = True
-        Me.Chkchart.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.Chkchart.Location = New System.Drawing.Point(706, 354)
-        Me.Chkchart.Name = "Chkchart"
-        Me.Chkchart.Size = New System.Drawing.Size(51, 17)
-        Me.Chkchart.TabIndex = 270
-        Me.Chkchart.Text = "Chart"
-        Me.Chkchart.UseVisualStyleBackColor = True
-        '
-        'Chart
-        '
-        ChartArea9.Name = "ChartArea1"
-        Me.Chart.ChartAreas.Add(ChartArea9)
-        Legend9.Name = "Legend1"
-        Me.Chart.Legends.Add(Legend9)
-        Me.Chart.Location = New System.Drawing.Point(6, 345)
-        Me.Chart.Name = "Chart"
-        Series9.ChartArea = "ChartArea1"
-        Series9.Legend = "Legend1"
-        Series9.Name = "Series1"
-        Me.Chart.Series.Add(Series9)
-        Me.Chart.Size = New System.Drawing.Size(589, 186)
-        Me.Chart.TabIndex = 269
-        Me.Chart.Text = "Chart2"
         '
         'Frasave
         '
@@ -463,7 +427,6 @@ Partial Class ReVoucher
         Me.Framain.PerformLayout()
         CType(Me.NumUpdown, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.KtFlex1, System.ComponentModel.ISupportInitialize).EndInit()
-        CType(Me.Chart, System.ComponentModel.ISupportInitialize).EndInit()
         Me.Frasave.ResumeLayout(False)
         CType(Me.ErrMsg, System.ComponentModel.ISupportInitialize).EndInit()
         Me.PnlHeader.ResumeLayout(False)
@@ -493,8 +456,6 @@ Partial Class ReVoucher
     Friend WithEvents CmdExit As System.Windows.Forms.Button
     Friend WithEvents CmdSave As System.Windows.Forms.Button
     Friend WithEvents CmdDelete As System.Windows.Forms.Button
-    Friend WithEvents Chart As System.Windows.Forms.DataVisualization.Charting.Chart
-    Friend WithEvents Chkchart As System.Windows.Forms.CheckBox
     Friend WithEvents KtFlex1 As AxProject1.AxKtFlex
     Friend WithEvents PnlHeader As System.Windows.Forms.Panel
     Friend WithEvents BtnHeaderClose As System.Windows.Forms.Button

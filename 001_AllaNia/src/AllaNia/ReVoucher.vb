@@ -4,9 +4,10 @@ Imports System.IO
 
 Namespace allaNia
 ''' <summary>
-''' Posted return entry ('Re' vouchers, opened from LedgerNew and UnAdjRct), the twin of SEvoucher:
-''' a posted voucher is loaded by number into the KtFlex1 grid, edited, checked for branch, date
-''' range and debit/credit balance, then sent back through DbService1 as XML detail rows.
+''' Posted return entry ('Re' vouchers, opened from LedgerNew and UnAdjRct), the twin of SEvoucher
+''' without its balance chart: a posted voucher is loaded by number into the KtFlex1 grid, edited,
+''' checked for branch, date range and debit/credit balance, then sent back through DbService1 as
+''' XML detail rows.
 ''' </summary>
 Public Class ReVoucher
 
@@ -117,58 +118,6 @@ Public Class ReVoucher
             TxtBc_Validating(Me, Nothing)
         Catch
         End Try
-    End Sub
-    ''' <summary>
-    ''' Fills Ctl with report file names that match Fl in the Reports folder, without the folder
-    ''' part. Directory.GetFiles throws if that folder does not exist.
-    ''' </summary>
-    Private Sub Get_Rpt(ByRef Ctl As ComboBox, ByVal Fl As String)
-        Dim Filtered() As String = Directory.GetFiles(Application.StartupPath & "\Reports", Fl)
-        Dim file As [String]
-        Dim RLen As Integer
-        Dim Alen As Integer
-        Ctl.Items.Clear()
-        For Each file In Filtered
-
-            If System.IO.File.Exists(file) Then
-
-                Alen = Len(file)
-                RLen = Len(Application.StartupPath & "\Reports\")
-
-                ' With StartupPath "C:\App", RLen is 15. A file "C:\App\Reports\sv.rpt" has Alen
-                ' 21, so Mid returns the last 6 characters, "sv.rpt".
-                Ctl.Items.Add(Mid(file, RLen + 1, Alen - RLen))
-
-            End If
-        Next
-    End Sub
-
-    ''' <summary>
-    ''' Charts the monthly balance of account id between Dtf and Dtt. Dates are passed as yyyy-MM-dd
-    ''' text.
-    ''' </summary>
-    Private Sub GETCHART(ByVal id As Double, ByVal Dtf As String, ByVal Dtt As String)
-        Dim DT As New DataTable
-        Dim i As Integer
-        i = 1
-        DbService1.Url = m_URL
-        Dim DS As DataSet = DbService1.fvGetCHART(m_Constring, id, Dtf, Dtt, "YOUR_SERVICE_USER", "YOUR_SERVICE_PASSWORD")
-        DT = DS.Tables(0)
-        Dim p1 As DataVisualization.Charting.DataPoint
-        p1 = New DataVisualization.Charting.DataPoint()
-        ' Clearing removes the designer's Series1, so only the series added below remain.
-        Chart.Series.Clear()
-        Chart.Series.Add("Balance")
-
-        For Each dr As DataRow In DT.Rows
-            p1 = New DataVisualization.Charting.DataPoint()
-            p1.SetValueXY(i, rnull(dr.Item("amt")))
-            ' Each row adds an empty series named "n-mth/yr". It shows only as a legend entry
-            ' labelling point n. The values themselves go into "Balance".
-            Chart.Series.Add(i & "-" & RnullS(dr.Item("mth")) & "/" & RnullS(dr.Item("yr")))
-            Chart.Series("Balance").Points.Add(p1)
-            i = i + 1
-        Next
     End Sub
     Private Sub TxtBc_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TxtBc.KeyDown
         Try
@@ -707,7 +656,6 @@ Public Class ReVoucher
                 If Len(Trim(KtFlex1.get_TextMatrix(KtFlex1.Row, 3))) = 0 Then
                     KtFlex1.set_TextMatrix(KtFlex1.Row, 3, Trim(TxtRem.Text))
                 End If
-                If Chkchart.Checked = True Then GETCHART(Acdata.Acid, Format(m_Sysc.AcStartDate, "yyyy-MM-dd"), Format(dtpdt.Value, "yyyy-MM-dd"))
                 KtFlex1.Tag = "10"
             End If
         End If
