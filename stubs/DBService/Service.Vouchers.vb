@@ -752,38 +752,5 @@ Partial Public Class DBService
         End Try
     End Function
 #End Region
-#Region "Cheque clearing"
-    ''' <summary>
-    ''' The entries of bank account Cod dated dtf to dtt (branch Brcod, or every branch when it is
-    ''' blank) for ChequeReal: Opt 0 those not yet cleared, 1 the cleared ones, 2 all. An entry is
-    ''' cleared when its le_flg is 'Y'; le_cdt is then its clearing date.
-    ''' </summary>
-    Public Function fvGetBrsentry(ByVal sCons As String, ByVal dtf As String, ByVal dtt As String, ByVal Brcod As String, ByVal Cod As String, ByVal Opt As Integer, ByVal Wusr As String, ByVal Wpwd As String) As DataSet
-        Return GetDataSet(sCons, "select l.le_id, l.le_dt, l.le_vtyp, l.le_vn, l.le_opc, o.ac_nm, l.le_rn, l.le_chn, l.le_chdt, " &
-            "case when l.le_tc = '1' then l.le_amt else 0 end as le_DRamt, case when l.le_tc = '2' then l.le_amt else 0 end as le_CRamt, " &
-            "case when coalesce(l.le_flg, '') = 'Y' then l.le_cdt end as le_cdt, l.le_flg from ledger l left join acmas o on o.ac_cod = l.le_opc " &
-            "where l.le_cod = @cod and (cast(@bc as text) = '' or l.le_bc = @bc) and l.le_dt >= cast(@f as timestamp) " &
-            "and l.le_dt < cast(@t as timestamp) + interval '1 day' and l.le_amt <> 0 " &
-            "and (@opt = 2 or (@opt = 1 and coalesce(l.le_flg, '') = 'Y') or (@opt = 0 and coalesce(l.le_flg, '') <> 'Y')) " &
-            "order by l.le_dt, l.le_vtyp, l.le_vn, l.le_sn",
-            "cod", Trim(Cod), "bc", Trim(Brcod), "f", dtf, "t", dtt, "opt", Opt)
-    End Function
-
-    ''' <summary>Sets the clearing date and flag ('Y' cleared, '' not) of ledger entry ID.</summary>
-    Public Function fbUPD_BRSENT(ByVal DT As String, ByVal fLG As String, ByVal ID As Double, ByVal sCons As String, ByVal Wusr As String, ByVal Wpwd As String) As Boolean
-        Return Execute(sCons, "update ledger set le_cdt = @dt, le_flg = @flg where le_id = @id", "dt", ToDate(DT), "flg", Trim(fLG), "id", CLng(ID)) = 1
-    End Function
-
-    ''' <summary>
-    ''' The balance of bank account acid up to ToDt in the books (BOOKBAL) and as cleared by the bank
-    ''' (BANKBAL, the entries flagged 'Y' with a clearing date up to ToDt), in branch Brid (0: all).
-    ''' </summary>
-    Public Function GetBRSBAL(ByVal TS As String, ByVal ToDt As String, ByRef Brid As Double, ByVal acid As Double) As DataSet
-        Return GetDataSet(TS, "select coalesce(sum(case when le_dt < cast(@t as timestamp) + interval '1 day' then le_amt * le_trn end), 0) as ""BOOKBAL"", " &
-            "coalesce(sum(case when coalesce(le_flg, '') = 'Y' and le_cdt < cast(@t as timestamp) + interval '1 day' then le_amt * le_trn end), 0) as ""BANKBAL"" " &
-            "from ledger where le_acid = @acid and (@brid = 0 or le_brid = @brid)",
-            "t", ToDt, "acid", CLng(acid), "brid", CLng(Brid))
-    End Function
-#End Region
 End Class
 End Namespace

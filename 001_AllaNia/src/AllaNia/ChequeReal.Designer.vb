@@ -204,7 +204,7 @@ Partial Class ChequeReal
         '
         Me.CmbOpt.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.CmbOpt.Font = New System.Drawing.Font("Segoe UI Semibold", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.CmbOpt.Items.AddRange(New Object() {"Uncleared", "Cleared", "All"})
+        Me.CmbOpt.Items.AddRange(New Object() {"Uncleared", "All"})
         Me.CmbOpt.Location = New System.Drawing.Point(400, 47)
         Me.CmbOpt.Name = "CmbOpt"
         Me.CmbOpt.Size = New System.Drawing.Size(130, 23)

@@ -1,9 +1,9 @@
 Namespace allaNia
 ''' <summary>
 ''' Cheque Clearing Entry (Transactions > Cheque Clearing Entry): lists the entries of a bank
-''' account between two dates (uncleared, cleared or all) through ClassBrsEntryFn, takes the date
-''' each cleared in the bank, and saves the clearing dates; the balances as per books and as per
-''' bank are shown for the To date.
+''' account between two dates (those not cleared by the To date, or all) through ClassBrsEntryFn,
+''' takes the date each cleared in the bank, and saves the clearing dates; the balances as per
+''' books and as per bank are shown for the To date.
 ''' </summary>
 Public Class ChequeReal
 
@@ -138,11 +138,11 @@ Public Class ChequeReal
                 Dt.Rows.Add(rnull(r("le_id")),
                             Format(Rnulld(r("le_dt")), "dd/MM/yyyy"),
                             RnullS(r("le_vtyp")) & " " & RnullS(r("le_vn")),
-                            RnullS(r("le_opc")) & " " & RnullS(r("ac_nm")),
+                            RnullS(r("particulars")),
                             IIf(Len(Trim(RnullS(r("le_chn")))), RnullS(r("le_chn")), RnullS(r("le_rn"))),
                             IIf(IsDBNull(r("le_chdt")), "", Format(Rnulld(r("le_chdt")), "dd/MM/yyyy")),
-                            rnull(r("le_DRamt")),
-                            rnull(r("le_CRamt")),
+                            rnull(r("debit")),
+                            rnull(r("credit")),
                             Not IsDBNull(r("le_cdt")),
                             IIf(IsDBNull(r("le_cdt")), DBNull.Value, r("le_cdt")))
             Next
@@ -181,8 +181,8 @@ Public Class ChequeReal
         Dim Dt As New DataTable
         BrsDataFn.GetbrsBAL(Val(TxtCode.Tag), Format(dtpTo.Value, "yyyy-MM-dd"), Val(TxtBc.Tag), Dt, DbService1)
         If Dt.Rows.Count > 0 Then
-            LblBookBal.Text = Trim(TransformN(Math.Abs(rnull(Dt.Rows(0)("BOOKBAL"))), 13, m_IDecpos, True, "")) & IIf(rnull(Dt.Rows(0)("BOOKBAL")) < 0, " Cr", " Dr")
-            LblBankBal.Text = Trim(TransformN(Math.Abs(rnull(Dt.Rows(0)("BANKBAL"))), 13, m_IDecpos, True, "")) & IIf(rnull(Dt.Rows(0)("BANKBAL")) < 0, " Cr", " Dr")
+            LblBookBal.Text = Trim(TransformN(Math.Abs(rnull(Dt.Rows(0)("bookbal"))), 13, m_IDecpos, True, "")) & IIf(rnull(Dt.Rows(0)("bookbal")) < 0, " Cr", " Dr")
+            LblBankBal.Text = Trim(TransformN(Math.Abs(rnull(Dt.Rows(0)("bankbal"))), 13, m_IDecpos, True, "")) & IIf(rnull(Dt.Rows(0)("bankbal")) < 0, " Cr", " Dr")
         End If
     End Sub
 
@@ -208,7 +208,7 @@ Public Class ChequeReal
             For Each r As DataRow In Dt.Rows
                 If r.RowState = DataRowState.Modified Then
                     If r("Cleared") = True And Not IsDBNull(r("ClDate")) Then
-                        BrsDataFn.AddBrs(Format(CDate(r("ClDate")), "yyyy-MM-dd"), "Y", r("Id"), DbService1)
+                        BrsDataFn.AddBrs(Format(CDate(r("ClDate")), "yyyy-MM-dd"), "1", r("Id"), DbService1)
                     Else
                         BrsDataFn.AddBrs("", "", r("Id"), DbService1)
                     End If
