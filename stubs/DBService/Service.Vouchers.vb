@@ -752,5 +752,19 @@ Partial Public Class DBService
         End Try
     End Function
 #End Region
+
+#Region "Account chart"
+    ''' <summary>
+    ''' The balance (debit positive) of account ID at the end of each month from DTF to DTT, as amt
+    ''' with the month (mth) and year (yr), for the voucher screens' balance chart.
+    ''' </summary>
+    Public Function fvGetCHART(ByVal sCons As String, ByVal ID As Double, ByVal DTF As String, ByVal DTT As String, ByVal Wusr As String, ByVal Wpwd As String) As DataSet
+        Return GetDataSet(sCons, "select coalesce((select sum(le_amt * le_trn) from ledger where le_acid = @id " &
+            "and le_dt < least(m + interval '1 month', cast(@t as timestamp) + interval '1 day')), 0) as amt, " &
+            "extract(month from m)::int as mth, extract(year from m)::int as yr " &
+            "from generate_series(date_trunc('month', cast(@f as timestamp)), cast(@t as timestamp), interval '1 month') as m order by m",
+            "id", CLng(ID), "f", DTF, "t", DTT)
+    End Function
+#End Region
 End Class
 End Namespace
