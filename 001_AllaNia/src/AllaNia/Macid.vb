@@ -1,0 +1,45 @@
+Imports System.IO
+Namespace allaNia
+''' <summary>
+''' Tools > Macid Setting: the machines (MACTBL) that may work in a company whose FM_USER is YES.
+''' The grid lists their ids (ClassUserFn.GetMacid); Save writes the list back
+''' (ClassUserFn.AddMacid). This machine's id is shown for entering it.
+''' </summary>
+Public Class Macid
+    Private UserdataFn As New ClassUserFn()
+    Private MacDt As New DataTable
+
+    Private Sub Macid_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
+        WindowState = FormWindowState.Normal
+    End Sub
+
+    Private Sub Macid_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+        AutoValidate = Windows.Forms.AutoValidate.Disable
+        Me.Dispose()
+    End Sub
+
+    Private Sub Macid_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        LblMacid.Text = M_Macid
+        UserdataFn.GetMacid(MacDt)
+        DgvMac.DataSource = MacDt
+        DgvMac.Columns("M_ID").HeaderText = "Machine Id"
+        DgvMac.Columns("M_ID").Width = 350
+    End Sub
+
+    Private Sub cmdExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdExit.Click
+        Close()
+    End Sub
+
+    Private Sub CmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdSave.Click
+        Dim sr As New StringWriter
+        DgvMac.EndEdit()
+        MacDt.TableName = "Table"
+        MacDt.WriteXml(sr)
+        If UserdataFn.AddMacid(sr.ToString) = False Then
+            MessageBox.Show("not updated")
+            Exit Sub
+        End If
+        Close()
+    End Sub
+End Class
+End Namespace
