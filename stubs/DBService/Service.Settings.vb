@@ -72,5 +72,188 @@ Partial Public Class DBService
     Private Shared Function XmlDate(ByVal S As String) As Date
         Return XmlConvert.ToDateTime(S, XmlDateTimeSerializationMode.Unspecified).Date
     End Function
+
+    ''' <summary>
+    ''' Ledger Closing (the work of the LEDGERCLOSING procedure LedgerClosing sends): the balance
+    ''' of each account (AC_TYP 1) and branch up to Dt (yyyy/MM/dd) becomes an opening entry ('Op',
+    ''' dated Dt, OP-year), the ledger up to Dt is deleted and those entries take its place, SY_OP
+    ''' takes the last opening number, and the transactions up to Dt are deleted from the tables
+    ''' that this catalog holds. Returns the opening entries.
+    ''' </summary>
+    Public Function LEDGERCLOSING(ByVal Scon As String, ByVal Dt As String, ByVal wusr As String, ByVal wpwd As String) As DataSet
+        Dim Cut As Date = Date.ParseExact(Trim(Dt), "yyyy/MM/dd", CultureInfo.InvariantCulture)
+        Using Cn As NpgsqlConnection = Connect(Scon)
+            Using Tr As NpgsqlTransaction = Cn.BeginTransaction()
+                Dim Bal As DataSet = Fill(Cn, "select max(ac_cod) as ac_cod, max(ac_id) as ac_id, le_bc, max(le_brid) as le_brid, " &
+                    "sum(le_amt * le_trn) as le_amt from acmas join ledger on ac_id = le_acid where ac_typ = 1 and le_dt::date <= @dt " &
+                    "group by ac_cod, le_bc order by max(ac_nm)", "", New Object() {"dt", Cut})
+                Run(Cn, "delete from ledger where le_dt::date <= @dt", "dt", Cut)
+                Dim Vn As Integer = 0
+                For Each R As DataRow In Bal.Tables(0).Rows
+                    Dim Amt As Double = If(IsDBNull(R("le_amt")), 0, CDbl(R("le_amt")))
+                    If Math.Abs(Amt) <= 0.0001 Then Continue For
+                    Vn += 1
+                    Run(Cn, "insert into ledger (le_tc, le_rn, le_dt, le_cod, le_opc, le_amt, le_cdt, le_flg, le_sn, le_vtyp, le_bc, le_vn, " &
+                        "le_trn, le_pc, le_rem, le_rc, le_acid, le_vtypid, le_brid) values (@tc, @rn, @dt, @cod, '.T.', @amt, @dt, '', 1, 'Op', " &
+                        "@bc, @vn, @trn, '', '', '', @acid, 8, @brid)",
+                        "tc", If(Amt < 0, "2", "1"), "rn", "OP-" & Trim(Dt).Substring(0, 4), "dt", Cut, "cod", R("ac_cod").ToString(),
+                        "amt", Math.Abs(Amt), "bc", RnullText(R("le_bc")), "vn", Vn, "trn", If(Amt < 0, -1, 1), "acid", R("ac_id"), "brid", R("le_brid"))
+                Next
+                Run(Cn, "update sysc set sy_op = (select coalesce(max(le_vn), 0) from ledger where le_vtyp = 'Op')")
+                For Each T As String() In ClosedTables
+                    If Scalar(Cn, "select to_regclass(@t)::text", "t", T(0)) IsNot Nothing Then
+                        Run(Cn, "delete from " & T(0) & " where " & T(1) & "::date <= @dt", "dt", Cut)
+                    End If
+                Next
+                Tr.Commit()
+            End Using
+            Return Fill(Cn, "select le_vn, le_cod, le_bc, le_tc, le_amt, le_dt from ledger where le_vtyp = 'Op' and le_dt::date = @dt order by le_vn",
+                "", New Object() {"dt", Cut})
+        End Using
+    End Function
+
+    ''' <summary>The transaction tables (with their date columns) that LEDGERCLOSING empties up to its date.</summary>
+    Private Shared ReadOnly ClosedTables As String()() = {
+        New String() {"salhead", "sh_dt"}, New String() {"saldet", "sd_dt"}, New String() {"rcthead", "rh_dt"}, New String() {"rctdet", "rd_dt"},
+        New String() {"adjdet", "ad_dt"}, New String() {"adjhead", "ah_dt"}, New String() {"cashierhead", "ca_dt"}, New String() {"col", "co_dt"},
+        New String() {"credit", "cr_dt"}, New String() {"jobinwarddet", "jd_dt"}, New String() {"jobinwardhead", "jh_dt"},
+        New String() {"joboutwarddet", "jod_dt"}, New String() {"joboutwardhead", "joh_dt"}, New String() {"jobproductiondet", "jpd_dt"},
+        New String() {"jobproductionhead", "jph_dt"}, New String() {"pretdet", "rd_dt"}, New String() {"prethead", "rh_dt"},
+        New String() {"rentsaldet", "rd_dt"}, New String() {"rentsalhead", "rh_dt"}, New String() {"sretdet", "sd_dt"},
+        New String() {"srethead", "sh_dt"}, New String() {"tfrdet", "sd_dt"}, New String() {"tfrhead", "sh_dt"}}
+
+    ''' <summary>A text column's value, "" for NULL.</summary>
+    Private Shared Function RnullText(ByVal V As Object) As String
+        If V Is Nothing OrElse IsDBNull(V) Then Return ""
+        Return V.ToString()
+    End Function
+
+    ''' <summary>
+    ''' Balance Transfer (the work of the BALANCETFR procedure BalanceTransfer sends): carries the
+    ''' balances up to Dt (yyyy/MM/dd) of year catalog Fdb into this one as opening entries ('Op')
+    ''' for the accounts (AC_TYP 1) of branches Brcod (a list with commas) outside groups Grp. With
+    ''' bill-wise outstanding (SY_BOUT, SY_POUT = Y) customers (SD) and suppliers (SC) carry their
+    ''' open bills instead, with one entry for what the bills leave of the balance. Accounts this
+    ''' catalog lacks are added; its earlier opening entries of those branches and groups go. "1"
+    ''' when done, else the message the screen shows.
+    ''' </summary>
+    Public Function BalTfr(ByVal Scon As String, ByVal Dt As String, ByVal Grp As String, ByVal Brcod As String, ByVal Fdb As String, ByVal wusr As String, ByVal wpwd As String) As String
+        Try
+            Dim Cut As Date = Date.ParseExact(Trim(Dt), "yyyy/MM/dd", CultureInfo.InvariantCulture)
+            Dim Grps() As String = ListOf(Grp)
+            Dim Brs() As String = ListOf(Brcod)
+            Dim Src As New Data.Common.DbConnectionStringBuilder
+            Src.ConnectionString = Scon
+            Src("Initial Catalog") = Trim(Fdb)
+            Using Cn As NpgsqlConnection = Connect(Scon)
+                Dim BrIds As New List(Of Long)
+                Using Ds As DataSet = Fill(Cn, "select br_id from brmas where br_cod = any (@brs)", "", New Object() {"brs", Brs})
+                    For Each R As DataRow In Ds.Tables(0).Rows
+                        BrIds.Add(CLng(R(0)))
+                    Next
+                End Using
+                Dim Bout As String = RnullText(Scalar(Cn, "select coalesce(sy_bout, '') from sysc limit 1"))
+                Dim Pout As String = RnullText(Scalar(Cn, "select coalesce(sy_pout, '') from sysc limit 1"))
+                Dim P() As Object = {"grps", Grps, "brids", BrIds.ToArray(), "dt", Cut}
+                Dim Where As String = " not (cast(ac_gc as text) = any (@grps)) and le_brid = any (@brids) and ac_typ = 1 and ac_id = le_acid and le_dt::date <= @dt "
+                Dim AcBal, SdBal, ScBal As DataTable
+                Using SrcCn As NpgsqlConnection = Connect(Src.ConnectionString)
+                    AcBal = Fill(SrcCn, "select max(ac_cod) as ac_cod, max(ac_nm) as ac_nm, max(ac_gc) as ac_gc, max(ac_pl) as ac_pl, max(ac_typ) as ac_typ, " &
+                        "max(ac_untyp) as ac_untyp, le_bc, sum(le_amt * le_trn) as le_amt, max(ac_grid) as ac_grid from acmas, ledger where" & Where &
+                        "group by ac_cod, le_bc order by max(ac_nm)", "", P).Tables(0)
+                    SdBal = If(Bout = "Y", OpenBills(SrcCn, "SD", Where, P), Nothing)
+                    ScBal = If(Pout = "Y", OpenBills(SrcCn, "SC", Where, P), Nothing)
+                End Using
+                ' The entries: le_tc, le_rn, le_dt, le_cod, le_amt (signed), le_bc.
+                Dim Op As New List(Of Object())
+                Dim Opref As String = "OP-" & Trim(Dt).Substring(0, 4)
+                For Each R As DataRow In AcBal.Rows
+                    If Bout = "Y" AndAlso RnullText(R("ac_untyp")) = "SD" Then Continue For
+                    If Pout = "Y" AndAlso RnullText(R("ac_untyp")) = "SC" Then Continue For
+                    Op.Add(New Object() {Opref, Cut, R("ac_cod"), If(IsDBNull(R("le_amt")), 0.0, CDbl(R("le_amt"))), R("le_bc")})
+                Next
+                For Each Bills As DataTable In New DataTable() {SdBal, ScBal}
+                    If Bills Is Nothing Then Continue For
+                    For Each R As DataRow In Bills.Rows
+                        Op.Add(New Object() {R("le_rn"), R("le_dt"), R("ac_cod"), CDbl(R("le_amt")), R("le_bc")})
+                    Next
+                Next
+                ' What the open bills leave of each customer's or supplier's balance.
+                For Each Pair As Object() In New Object() {New Object() {"SD", SdBal}, New Object() {"SC", ScBal}}
+                    Dim Bills As DataTable = CType(Pair(1), DataTable)
+                    If Bills Is Nothing Then Continue For
+                    For Each R As DataRow In AcBal.Rows
+                        If RnullText(R("ac_untyp")) <> CStr(Pair(0)) Then Continue For
+                        Dim Billed As Object = Bills.Compute("sum(le_amt)", "ac_cod = '" & R("ac_cod").ToString().Replace("'", "''") & "' and le_bc = '" & RnullText(R("le_bc")).Replace("'", "''") & "'")
+                        Dim Rest As Double = If(IsDBNull(R("le_amt")), 0.0, CDbl(R("le_amt"))) - If(IsDBNull(Billed), 0.0, CDbl(Billed))
+                        Op.Add(New Object() {Opref, Cut, R("ac_cod"), Rest, R("le_bc")})
+                    Next
+                Next
+                Using Tr As NpgsqlTransaction = Cn.BeginTransaction()
+                    For Each R As DataRow In AcBal.Rows
+                        Run(Cn, "insert into acmas (ac_cod, ac_nm, ac_pl, ac_typ, ac_gc, ac_untyp, ac_grid) select @cod, @nm, @pl, @typ, @gc, @untyp, @grid " &
+                            "where not exists (select 1 from acmas where ac_cod = @cod)", "cod", R("ac_cod").ToString(), "nm", RnullText(R("ac_nm")),
+                            "pl", RnullText(R("ac_pl")), "typ", R("ac_typ"), "gc", RnullText(R("ac_gc")), "untyp", RnullText(R("ac_untyp")), "grid", R("ac_grid"))
+                    Next
+                    Run(Cn, "delete from ledger using acmas where le_cod = ac_cod and le_vtyp = 'Op' and not (cast(ac_gc as text) = any (@grps)) " &
+                        "and cast(le_bc as text) = any (@brs)", "grps", Grps, "brs", Brs)
+                    Dim Vn As Integer = 0
+                    For Each E As Object() In Op
+                        If Math.Abs(CDbl(E(3))) > 0.0001 Then Vn += 1
+                    Next
+                    Dim Count As Integer = Vn
+                    Vn = 0
+                    For Each E As Object() In Op
+                        Dim Amt As Double = CDbl(E(3))
+                        If Math.Abs(Amt) <= 0.0001 Then Continue For
+                        Vn += 1
+                        ' Numbered after the count of the entries, as the procedure numbered them.
+                        Run(Cn, "insert into ledger (le_tc, le_rn, le_dt, le_cod, le_opc, le_amt, le_cdt, le_flg, le_sn, le_vtyp, le_bc, le_vn, le_trn, " &
+                            "le_pc, le_rem, le_rc, le_acid, le_brid, le_opcacid, le_vtypid) select @tc, @rn, @dt, @cod, '.T.', @amt, @dt, '', 1, 'Op', @bc, " &
+                            "@vn, @trn, '', '', '', (select ac_id from acmas where ac_cod = @cod), (select br_id from brmas where br_cod = @bc), " &
+                            "(select ac_id from acmas where ac_cod = '.T.'), 8",
+                            "tc", If(Amt < 0, "2", "1"), "rn", RnullText(E(0)), "dt", E(1), "cod", E(2).ToString(), "amt", Math.Abs(Amt),
+                            "bc", RnullText(E(4)), "vn", Count + Vn, "trn", If(Amt < 0, -1, 1))
+                    Next
+                    Run(Cn, "update sysc set sy_op = (select coalesce(max(le_vn), 0) from ledger where le_vtyp = 'Op')")
+                    Tr.Commit()
+                End Using
+            End Using
+            Return "1"
+        Catch ex As Exception
+            Console.Error.WriteLine("BalTfr: " & ex.Message)
+            Return ex.Message
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' The open bills of the customers (SD) or suppliers (SC) in year catalog SrcCn, each with
+    ''' what is left of it (signed: debit positive): bills less what settled them by the cut-off,
+    ''' and entries on the other side less what they settled.
+    ''' </summary>
+    Private Function OpenBills(ByVal SrcCn As NpgsqlConnection, ByVal Untyp As String, ByVal Where As String, ByVal P() As Object) As DataTable
+        Dim BillTc As String = If(Untyp = "SD", "1", "2")
+        Dim OtherTc As String = If(Untyp = "SD", "2", "1")
+        Dim Sign As String = If(Untyp = "SD", "", "-")
+        Dim Cols As String = "max(ac_cod) as ac_cod, max(le_rn) as le_rn, max(le_dt) as le_dt, max(le_bc) as le_bc, "
+        Dim Pars As New List(Of Object)(P)
+        Pars.AddRange(New Object() {"untyp", Untyp, "billtc", BillTc, "othertc", OtherTc})
+        Dim Bills As DataTable = Fill(SrcCn, "select " & Cols & Sign & "(max(le_amt) - sum(coalesce(co_amt, 0))) as le_amt from acmas, ledger " &
+            "left join col on le_rn = co_bno and co_tc = @billtc and co_dt::date <= @dt and le_dt = co_bdt and le_acid = co_acid and le_brid = co_brid " &
+            "and co_vtyp <> 'Ch' where" & Where & "and ac_untyp = @untyp and le_tc = @billtc and coalesce(le_amt, 0) <> 0 " &
+            "group by le_cod, le_rn, le_dt having max(le_amt) - sum(coalesce(co_amt, 0)) > 0.001", "", Pars.ToArray()).Tables(0)
+        Dim Others As DataTable = Fill(SrcCn, "select " & Cols & If(Sign = "", "-", "") & "(max(le_amt) - sum(coalesce(co_amt, 0) - coalesce(co_ldis, 0))) as le_amt " &
+            "from acmas, ledger left join col on le_vtyp = co_vtyp and le_vn = co_vn and le_sn = co_sn and le_dt = co_dt and le_acid = co_acid " &
+            "and le_brid = co_brid and co_tc = @billtc and co_bno <> 'OAC' where" & Where & "and le_vtyp not in ('RD', 'PD', 'JD', 'SD', 'TD', 'Cd') " &
+            "and ac_untyp = @untyp and le_tc = @othertc and coalesce(le_amt, 0) <> 0 group by le_cod, le_vtyp, le_vn, le_sn " &
+            "having max(le_amt) - sum(coalesce(co_amt, 0) - coalesce(co_ldis, 0)) > 0.001", "", Pars.ToArray()).Tables(0)
+        Bills.Merge(Others)
+        Return Bills
+    End Function
+
+    ''' <summary>The items of a list with commas, trimmed, without empty ones.</summary>
+    Private Shared Function ListOf(ByVal S As String) As String()
+        Return (If(S, "")).Split(","c).Select(Function(X) Trim(X)).Where(Function(X) X <> "").ToArray()
+    End Function
 End Class
 End Namespace
