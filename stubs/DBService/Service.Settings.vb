@@ -1,5 +1,5 @@
 ' Stand-in for the DBService web service: the web methods of the settings screens (Settings,
-' ENTRYPERIOD) and of the year-end tools.
+' ENTRYPERIOD), of the year-end tools (LedgerClosing, BalanceTransfer) and of the loyalty menu.
 Imports System.Globalization
 Imports System.Xml
 Imports Npgsql
@@ -254,6 +254,107 @@ Partial Public Class DBService
     ''' <summary>The items of a list with commas, trimmed, without empty ones.</summary>
     Private Shared Function ListOf(ByVal S As String) As String()
         Return (If(S, "")).Split(","c).Select(Function(X) Trim(X)).Where(Function(X) X <> "").ToArray()
+    End Function
+
+    ''' <summary>
+    ''' The loyalty member whose code (OPT 0), mobile (1) or card id (2) is sCode, with its type's
+    ''' tier, card type and freeze.
+    ''' </summary>
+    Public Function fvGET_LOYALTYMAS(ByVal sConnStr As String, ByVal sCode As String, ByVal OPT As Integer, ByVal USR As String, ByVal PWD As String) As DataSet
+        Dim Col As String = If(OPT = 1, "lm_mobile", If(OPT = 2, "lm_uid", "lm_cod"))
+        Return GetDataSet(sConnStr, "select lm_cod, lm_nm, lm_uid, lm_brcod, lm_email, lm_mobile, lm_nat, lm_crdt, lm_crusr, lm_inactive, lm_empcod, " &
+            "lm_dob, lm_dow, lm_gender, lm_mstatus, lm_ltyp, lt_nm, lt_ttyp, lt_ctyp, lt_freeze from loyaltymas left join loyaltytype on lt_id = lm_ltyp " &
+            "where " & Col & " = @code", "code", Trim(sCode))
+    End Function
+
+    ''' <summary>
+    ''' Adds (Editdata 0) or updates (1) the loyalty member Code from a serialised
+    ''' ClassFreeScheme; "1" when saved, else the message LoyaltyMas shows.
+    ''' </summary>
+    Public Function fbAddLOYALTYMAS(ByVal Ts As String, ByVal sCons As String, ByVal Xdet As String, ByVal Editdata As Integer, ByVal Code As String, ByVal USR As String, ByVal PWD As String) As String
+        Try
+            Dim X As New XmlData(Ts)
+            If Trim(Code) = "" Then Return "Code not given"
+            Dim Pars() As Object = {"cod", Trim(Code), "nm", X.Text("LmNm"), "uid", X.Text("LMUID"), "brcod", X.Text("LMBRCOD"), "email", X.Text("LMEMAIL"),
+                "mobile", X.Text("LMMOBILE"), "nat", X.Text("LMNAT"), "crdt", XmlDateOrNull(X.Text("LMCRDT")), "crusr", X.Text("LMCRUSR"),
+                "inactive", X.Int("LMINACTIVE"), "empcod", X.Text("LMEMPCOD"), "dob", XmlDateOrNull(X.Text("LmDob")), "dow", XmlDateOrNull(X.Text("LmWob")),
+                "gender", X.Int("LmGender"), "mstatus", X.Int("LmMstatus"), "ltyp", X.Int("LmLtyp")}
+            Using Cn As NpgsqlConnection = Connect(sCons)
+                If Editdata = 1 Then
+                    If Run(Cn, "update loyaltymas set lm_nm = @nm, lm_uid = @uid, lm_brcod = @brcod, lm_email = @email, lm_mobile = @mobile, lm_nat = @nat, " &
+                        "lm_inactive = @inactive, lm_empcod = @empcod, lm_dob = @dob, lm_dow = @dow, lm_gender = @gender, lm_mstatus = @mstatus, " &
+                        "lm_ltyp = @ltyp where lm_cod = @cod", Pars) = 0 Then Return "Member " & Trim(Code) & " not found"
+                Else
+                    If Scalar(Cn, "select 1 from loyaltymas where lm_cod = @cod", "cod", Trim(Code)) IsNot Nothing Then Return "Code already exists"
+                    Run(Cn, "insert into loyaltymas (lm_cod, lm_nm, lm_uid, lm_brcod, lm_email, lm_mobile, lm_nat, lm_crdt, lm_crusr, lm_inactive, lm_empcod, " &
+                        "lm_dob, lm_dow, lm_gender, lm_mstatus, lm_ltyp) values (@cod, @nm, @uid, @brcod, @email, @mobile, @nat, coalesce(@crdt, localtimestamp), " &
+                        "@crusr, @inactive, @empcod, @dob, @dow, @gender, @mstatus, @ltyp)", Pars)
+                End If
+            End Using
+            Return "1"
+        Catch ex As Exception
+            Console.Error.WriteLine("fbAddLOYALTYMAS: " & ex.Message)
+            Return ex.Message
+        End Try
+    End Function
+
+    ''' <summary>The loyalty type of that id.</summary>
+    Public Function fvGET_LOYALTYTYPE(ByVal sConnStr As String, ByVal sCode As Double, ByVal USR As String, ByVal PWD As String) As DataSet
+        Return GetDataSet(sConnStr, "select lt_id, lt_nm, lt_ttyp, lt_ctyp, lt_freeze from loyaltytype where lt_id = @id", "id", CInt(sCode))
+    End Function
+
+    ''' <summary>
+    ''' Saves loyalty type Id (a new one, numbered next, when Id is 0) from a serialised
+    ''' ClassFreeScheme; "1" when saved, else the message LoyaltyType shows.
+    ''' </summary>
+    Public Function fbAddLOYALTYTYPE(ByVal Ts As String, ByVal sCons As String, ByVal Xdet As String, ByVal Id As Integer, ByVal USR As String, ByVal PWD As String) As String
+        Try
+            Dim X As New XmlData(Ts)
+            If X.Text("LoyTypNm") = "" Then Return "Name not given"
+            Dim Pars() As Object = {"id", Id, "nm", X.Text("LoyTypNm"), "ttyp", X.Int("LoyTire"), "ctyp", X.Int("LoyCtyp"), "freeze", X.Int("Loyfreeze")}
+            Using Cn As NpgsqlConnection = Connect(sCons)
+                If Id = 0 OrElse Run(Cn, "update loyaltytype set lt_nm = @nm, lt_ttyp = @ttyp, lt_ctyp = @ctyp, lt_freeze = @freeze where lt_id = @id", Pars) = 0 Then
+                    Run(Cn, "insert into loyaltytype (lt_id, lt_nm, lt_ttyp, lt_ctyp, lt_freeze) select case when @id = 0 then coalesce(max(lt_id), 0) + 1 " &
+                        "else @id end, @nm, @ttyp, @ctyp, @freeze from loyaltytype", Pars)
+                End If
+            End Using
+            Return "1"
+        Catch ex As Exception
+            Console.Error.WriteLine("fbAddLOYALTYTYPE: " & ex.Message)
+            Return ex.Message
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' The points ledger of member Cf (every member when Cf is empty) from FromDt to ToDt
+    ''' (yyyy-MM-dd), grouped by MemberDetails: an opening row with the balance before FromDt,
+    ''' then each earning (Points) and redemption (Redeemed) with the running Balance.
+    ''' </summary>
+    Public Function fvGetLOYALTYLEDGER(ByVal C As String, ByVal FromDt As String, ByVal ToDt As String, ByVal Cf As String) As DataSet
+        Dim Dtf As Date = Date.ParseExact(Trim(FromDt), "yyyy-MM-dd", CultureInfo.InvariantCulture)
+        Dim Dtt As Date = Date.ParseExact(Trim(ToDt), "yyyy-MM-dd", CultureInfo.InvariantCulture)
+        Return GetDataSet(C, "with rows as (" &
+            "select p_lmcod as cod, null::timestamp as dt, 0::bigint as id, 'Opening' as billno, " &
+            "case when sum(p_pointamt * p_trn) > 0 then sum(p_pointamt * p_trn) else 0 end as pts, " &
+            "case when sum(p_pointamt * p_trn) < 0 then -sum(p_pointamt * p_trn) else 0 end as red " &
+            "from points where p_dt::date < @dtf and (@cf = '' or p_lmcod = @cf) group by p_lmcod " &
+            "union all select p_lmcod, p_dt, p_id, p_billno, case when p_trn = 1 then p_pointamt else 0 end, " &
+            "case when p_trn = -1 then p_pointamt else 0 end from points " &
+            "where p_dt::date between @dtf and @dtt and (@cf = '' or p_lmcod = @cf)) " &
+            "select trim(rows.cod || ' ' || coalesce(lm_nm, '') || ' ' || coalesce(lm_mobile, '')) as ""MemberDetails"", " &
+            "to_char(dt, 'DD/MM/YYYY') as ""Date"", row_number() over (partition by rows.cod order by dt nulls first, id) as ""Slno"", " &
+            "billno as ""BillNo"", pts as ""Points"", red as ""Redeemed"", " &
+            "sum(pts - red) over (partition by rows.cod order by dt nulls first, id) as ""Balance"" " &
+            "from rows left join loyaltymas on lm_cod = rows.cod order by rows.cod, dt nulls first, id",
+            "dtf", Dtf, "dtt", Dtt, "cf", Trim(Cf))
+    End Function
+
+    ''' <summary>A date as XmlSerializer writes it, or Nothing for an empty or the default (0001-01-01) one.</summary>
+    Private Shared Function XmlDateOrNull(ByVal S As String) As Object
+        If S = "" Then Return Nothing
+        Dim D As Date = XmlDate(S)
+        If D.Year <= 1 Then Return Nothing
+        Return D
     End Function
 End Class
 End Namespace

@@ -1,0 +1,106 @@
+Namespace allaNia
+''' <summary>
+''' Loyalty > Loyalty Types: a loyalty type's name, tier, card type and freeze
+''' (ClassFreeSchemeFn.GetLoyaltyType, InsertLOYALTYPE). A blank number saves a new type under
+''' the next number.
+''' </summary>
+Public Class LoyaltyType
+    Private Editing As Boolean
+    Dim Freedata As New ClassFreeScheme
+    Dim FreedataFn As New ClassFreeSchemeFn
+    Dim Userdata As New ClassUserMas
+    Dim UserdataFn As New ClassUserMasFn
+
+    Private Sub LoyaltyType_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+        Me.WindowState = FormWindowState.Normal
+    End Sub
+
+    Private Sub LoyaltyType_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        Me.AutoValidate = Windows.Forms.AutoValidate.Disable
+        Me.Dispose()
+    End Sub
+
+    Private Sub LoyaltyType_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+        If e.KeyCode = Keys.Escape Then
+            If MsgBox(m_MsgExit, MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
+                Me.Close()
+            End If
+        ElseIf e.KeyCode = Keys.Return Then
+            If TypeOf Me.ActiveControl Is Button Then Exit Sub
+            SendKeys.Send("{tab}")
+        End If
+    End Sub
+
+    Private Sub LoyaltyType_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        DbService1.Url = m_URL
+        If m_UserTyp = 0 Then
+            Userdata.Add = True
+            Userdata.Edit = True
+        Else
+            UserdataFn.LoadPrivileges(m_LogedinUser, "Loyalty Types", "LOYAL", Userdata)
+        End If
+        If Not Userdata.Add And Not Userdata.Edit Then
+            CmdSave.Enabled = False
+        End If
+        ClearAll()
+    End Sub
+
+    Public Sub ClearAll()
+        Txtname.Text = ""
+        CmbTier.SelectedIndex = 0
+        CmbCtyp.SelectedIndex = 0
+        ChkFreeze.Checked = False
+        Editing = False
+    End Sub
+
+    Sub scatter()
+        Txtname.Text = Trim(RnullS(Freedata.LoyTypNm))
+        CmbTier.SelectedIndex = Freedata.LoyTire
+        CmbCtyp.SelectedIndex = Freedata.LoyCtyp
+        ChkFreeze.Checked = (Freedata.Loyfreeze = 1)
+    End Sub
+
+    Private Sub TxtCode_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtCode.GotFocus
+        ClearAll()
+    End Sub
+
+    Private Sub TxtCode_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtCode.Validating
+        If Cmdexit.Focused Then Exit Sub
+        ' A blank number is a new type.
+        If Val(TxtCode.Text) = 0 Then
+            Editing = False
+            Exit Sub
+        End If
+        FreedataFn.GetLoyaltyType(Val(TxtCode.Text), Freedata)
+        If Freedata.LoyTypExist Then
+            Editing = True
+            If Not Userdata.Edit Then CmdSave.Enabled = False
+            scatter()
+        Else
+            Editing = False
+            If Not Userdata.Add Then e.Cancel = True
+        End If
+    End Sub
+
+    Private Sub CmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdSave.Click
+        If Trim(Txtname.Text) = "" Then
+            Txtname.Focus()
+            Exit Sub
+        End If
+        Freedata.LoyTypId = Val(TxtCode.Text)
+        Freedata.LoyTypNm = Trim(Txtname.Text)
+        Freedata.LoyTire = CmbTier.SelectedIndex
+        Freedata.LoyCtyp = CmbCtyp.SelectedIndex
+        Freedata.Loyfreeze = IIf(ChkFreeze.Checked, 1, 0)
+        Freedata.Xdet = ""
+        FreedataFn.InsertLOYALTYPE(Freedata)
+        TxtCode.Text = ""
+        ClearAll()
+        TxtCode.Focus()
+    End Sub
+
+    Private Sub Cmdexit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cmdexit.Click
+        Me.Close()
+    End Sub
+End Class
+End Namespace
