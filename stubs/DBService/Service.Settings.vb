@@ -356,5 +356,35 @@ Partial Public Class DBService
         If D.Year <= 1 Then Return Nothing
         Return D
     End Function
+
+    ''' <summary>The loyalty members made from dtf to dtt (yyyy-MM-dd), for Loyaltylist.</summary>
+    Public Function fvGetRPTLOYALTYMAS(ByVal sc As String, ByVal dtf As String, ByVal dtt As String) As DataSet
+        Return GetDataSet(sc, "select lm_cod as ""Code"", lm_nm as ""Name"", lm_mobile as ""Mobile"", lm_uid as ""CardId"", lm_email as ""Email"", " &
+            "lm_brcod as ""Branch"", lt_nm as ""LoyaltyType"", to_char(lm_crdt, 'DD/MM/YYYY') as ""Created"", " &
+            "case when lm_inactive = 1 then 'Inactive' else 'Active' end as ""Status"" from loyaltymas left join loyaltytype on lt_id = lm_ltyp " &
+            "where lm_crdt::date between @dtf and @dtt order by lm_nm",
+            "dtf", Date.ParseExact(Trim(dtf), "yyyy-MM-dd", CultureInfo.InvariantCulture), "dtt", Date.ParseExact(Trim(dtt), "yyyy-MM-dd", CultureInfo.InvariantCulture))
+    End Function
+
+    ''' <summary>
+    ''' The points earned and redeemed from dtf to dtt (yyyy-MM-dd) in branch Brcod (every branch
+    ''' when it is blank), bill by bill, for LoyaltyReport.
+    ''' </summary>
+    Public Function fvGetLoyaltyReport(ByVal Scon As String, ByVal dtf As String, ByVal dtt As String, ByVal Brcod As String, ByVal wusr As String, ByVal wpwd As String) As DataSet
+        Return GetDataSet(Scon, "select to_char(p_dt, 'DD/MM/YYYY') as ""Date"", p_billno as ""BillNo"", p_brcod as ""Branch"", p_lmcod as ""Code"", " &
+            "lm_nm as ""Name"", lm_mobile as ""Mobile"", case when p_trn = 1 then p_pointamt else 0 end as ""Points"", " &
+            "case when p_trn = -1 then p_pointamt else 0 end as ""Redeemed"" from points left join loyaltymas on lm_cod = p_lmcod " &
+            "where p_dt::date between @dtf and @dtt and (@br = '' or p_brcod = @br) order by p_dt, p_id",
+            "dtf", Date.ParseExact(Trim(dtf), "yyyy-MM-dd", CultureInfo.InvariantCulture), "dtt", Date.ParseExact(Trim(dtt), "yyyy-MM-dd", CultureInfo.InvariantCulture),
+            "br", Trim(Brcod))
+    End Function
+
+    ''' <summary>Each member's points earned, redeemed and left as on Dt (yyyy-MM-dd), for LoyaltySummary.</summary>
+    Public Function fvRptLoyaltySummary(ByVal sC As String, ByVal Dt As String) As DataSet
+        Return GetDataSet(sC, "select lm_cod as ""Code"", lm_nm as ""Name"", lm_mobile as ""Mobile"", " &
+            "coalesce(sum(case when p_trn = 1 then p_pointamt end), 0) as ""Points"", coalesce(sum(case when p_trn = -1 then p_pointamt end), 0) as ""Redeemed"", " &
+            "coalesce(sum(p_pointamt * p_trn), 0) as ""Balance"" from loyaltymas left join points on p_lmcod = lm_cod and p_dt::date <= @dt " &
+            "group by lm_cod, lm_nm, lm_mobile order by lm_nm", "dt", Date.ParseExact(Trim(Dt), "yyyy-MM-dd", CultureInfo.InvariantCulture))
+    End Function
 End Class
 End Namespace
