@@ -68,6 +68,11 @@ Partial Public Class DBService
         End Try
     End Function
 
+    ''' <summary>Every branch (the branch lists of BalanceTransfer and Closingentrycreation read BR_NM and BR_COD).</summary>
+    Public Function fvGetBranchall(ByVal sCons As String, ByVal wusr As String, ByVal wpwd As String) As DataSet
+        Return GetDataSet(sCons, "select BR_ID, BR_COD, BR_NM, BR_PL, BR_BUNIT from brmas order by br_nm")
+    End Function
+
     ''' <summary>A date as XmlSerializer writes it (2026-04-01T00:00:00), without its time of day.</summary>
     Private Shared Function XmlDate(ByVal S As String) As Date
         Return XmlConvert.ToDateTime(S, XmlDateTimeSerializationMode.Unspecified).Date
