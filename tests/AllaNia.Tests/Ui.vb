@@ -13,14 +13,18 @@ Public NotInheritable Class Ui
     Private Shared Marshal As Control
     Private Shared Started As Boolean
     Public Shared ReadOnly Messages As New List(Of String)
+    ''' <summary>When set, a modal window of the program is closed as soon as it shows.</summary>
+    Public Shared CloseModalForms As Boolean
 
-    Shared Sub New()
+    Private Shared Sub EnsureThread()
+        If Marshal IsNot Nothing Then Return
         Dim t As New Thread(Sub()
-                                Marshal = New Control()
-                                Dim h = Marshal.Handle
+                                Dim c As New Control()
+                                Dim h = c.Handle
                                 Dim answer As New System.Windows.Forms.Timer With {.Interval = 100}
                                 AddHandler answer.Tick, AddressOf AnswerMessageBoxes
                                 answer.Start()
+                                Marshal = c
                                 Ready.Set()
                                 Application.Run()
                             End Sub)
@@ -39,6 +43,9 @@ Public NotInheritable Class Ui
                 End SyncLock
                 f.Close()
                 Exit For
+            ElseIf CloseModalForms AndAlso f.Modal Then
+                f.Close()
+                Exit For
             End If
         Next
     End Sub
@@ -46,6 +53,7 @@ Public NotInheritable Class Ui
     ''' <summary>Runs body on the UI thread; an exception there fails the test.</summary>
     Public Shared Sub Run(body As Action)
         Dim err As Exception = Nothing
+        EnsureThread()
         Marshal.Invoke(New MethodInvoker(Sub()
                                              Try
                                                  If Not Started Then
