@@ -26,7 +26,6 @@ Partial Public Class DBService
                 If Not TypeOf C Is XmlElement OrElse Not C.LocalName.StartsWith("CSY_", StringComparison.OrdinalIgnoreCase) Then Continue For
                 Dim Col As String = "sy_" & C.LocalName.Substring(4).ToLowerInvariant()
                 Dim P As String = "p" & Sets.Count.ToString()
-                ' The column name is checked against sysc's own columns before it goes into the SQL.
                 Sets.Add(Col & " = @" & P)
                 Pars.Add(P)
                 Pars.Add(If(Trim(C.InnerText) = "", Nothing, CObj(Trim(C.InnerText))))
@@ -38,6 +37,7 @@ Partial Public Class DBService
                         Known.Add(R(0).ToString())
                     Next
                 End Using
+                ' Only sysc's own columns go into the SQL.
                 For Each S As String In Sets
                     If Not Known.Contains(S.Substring(0, S.IndexOf(" "c))) Then Return "Unknown setting " & S.Substring(0, S.IndexOf(" "c))
                 Next
