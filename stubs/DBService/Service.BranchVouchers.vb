@@ -264,7 +264,7 @@ Partial Public Class DBService
     ''' <summary>
     ''' The cheques of the PDC vouchers of types Types (their party lines) dated (OPT 0) or with
     ''' cheque dates (OPT 1) between the dates, in branch Brcod ("" for all): the bank is the one
-    ''' whose PDC account (pdcset) the voucher's header names; LE_FLG/s_flg is '*' once realised.
+    ''' whose PDC account (pdcset) the voucher's header names; LE_FLG is 'P' once the cheque is realised (s_flg '*').
     ''' </summary>
     Private Function PdcRegister(ByVal SC As String, ByVal FromDt As String, ByVal ToDt As String, ByVal OPT As Integer, ByVal Brcod As String,
             ByVal Types As String(), ByVal PdcCol As String) As DataSet
@@ -272,7 +272,7 @@ Partial Public Class DBService
         Using Cn As NpgsqlConnection = Connect(SC)
             Return Fill(Cn, "select p.le_id as ""LE_ID"", p.le_vtyp as ""LE_VTYP"", p.le_vn as ""LE_VN"", p.le_dt as ""LE_DT"", p.le_rn as ""LE_RN"", " &
                 "p.le_chdt as ""LE_CHDT"", p.le_cod as ""CODE"", a.ac_nm as ""PARTY"", coalesce(b.ac_cod, h.le_cod) as ""BANK_CODE"", " &
-                "coalesce(b.ac_nm, ha.ac_nm) as ""BANK"", p.le_amt as ""LE_AMT"", coalesce(p.le_flg, '') as ""LE_FLG"", coalesce(p.le_flg, '') as s_flg " &
+                "coalesce(b.ac_nm, ha.ac_nm) as ""BANK"", p.le_amt as ""LE_AMT"", coalesce(p.le_flg, '') as ""LE_FLG"", case when p.le_flg = 'P' then '*' else '' end as s_flg " &
                 "from ledger p join ledger h on h.le_vtyp = p.le_vtyp and h.le_vn = p.le_vn and h.le_sn = 0 " &
                 "left join acmas a on a.ac_id = p.le_acid left join acmas ha on ha.ac_id = h.le_acid " &
                 "left join pdcset s on s." & PdcCol & " = h.le_cod left join acmas b on b.ac_id = s.pd_bnkid " &
@@ -295,7 +295,8 @@ Partial Public Class DBService
     ''' Realises the cheques of Det (DataTable.WriteXml rows naming their cheque line by LE_ID) on
     ''' date Dt into bank Bnkcode: one 'PR' voucher moves each cheque from the PDC account of its
     ''' voucher's header to the bank (Opt 0, cheques received: bank debited; Opt 1, cheques issued:
-    ''' bank credited), and the cheque line is flagged '*' with Dt as its cleared date.
+    ''' bank credited); the cheque line is flagged 'P' with Dt as its cleared date, and so is the
+    ''' voucher's header line, which PDCOUT reads as a realised voucher that may not be edited.
     ''' </summary>
     Public Function fbAddPDCREAL(ByVal Brcod As String, ByVal Brid As Double, ByVal Dt As String, ByVal Bnkcode As String, ByVal Bnkid As Double, ByVal Opt As Integer,
             ByVal Det As String, ByVal sCons As String, ByVal Wusr As String, ByVal Wpwd As String) As Boolean
@@ -312,7 +313,7 @@ Partial Public Class DBService
                     For Each R As Dictionary(Of String, String) In DetRows(Det)
                         Dim Chq As DataSet = Fill(Cn, "select p.le_amt, p.le_rn, p.le_chn, p.le_chdt, p.le_cod, p.le_acid, h.le_cod as pdc, h.le_acid as pdcid " &
                             "from ledger p join ledger h on h.le_vtyp = p.le_vtyp and h.le_vn = p.le_vn and h.le_sn = 0 " &
-                            "where p.le_id = @id and p.le_sn > 0 and coalesce(p.le_flg, '') <> '*'", "", New Object() {"id", CLng(Val(Field(R, "LE_ID")))})
+                            "where p.le_id = @id and p.le_sn > 0 and coalesce(p.le_flg, '') <> 'P'", "", New Object() {"id", CLng(Val(Field(R, "LE_ID")))})
                         If Chq.Tables(0).Rows.Count = 0 Then Continue For
                         Dim C As DataRow = Chq.Tables(0).Rows(0)
                         Dim Amt As Double = CDbl(C("le_amt"))
@@ -324,7 +325,9 @@ Partial Public Class DBService
                         Sn += 1
                         AddLedger(Cn, "PR", Vn, Sn, RDt, C("pdc").ToString(), C("pdcid"), PdcTc, Amt, C("le_rn").ToString(), "", RDt, C("le_chdt"), C("le_chn").ToString(),
                             Nothing, "", "", Nothing, Bc, BrRow, "", Bank, BankAcid)
-                        Run(Cn, "update ledger set le_flg = '*', le_cdt = @dt where le_id = @id", "dt", RDt, "id", CLng(Val(Field(R, "LE_ID"))))
+                        Run(Cn, "update ledger set le_flg = 'P', le_cdt = @dt where le_id = @id", "dt", RDt, "id", CLng(Val(Field(R, "LE_ID"))))
+                        Run(Cn, "update ledger h set le_flg = 'P' from ledger p where p.le_id = @id and h.le_vtyp = p.le_vtyp and h.le_vn = p.le_vn and h.le_sn = 0",
+                            "id", CLng(Val(Field(R, "LE_ID"))))
                     Next
                     Tr.Commit()
                 End Using

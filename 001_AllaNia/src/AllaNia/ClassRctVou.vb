@@ -388,6 +388,41 @@ Public Class ClassRctVouFn
         Return vouno
     End Function
 
+    Public Sub AddPDCINVou(ByVal tblDataObj As ClassRctVou, ByVal Det As String, ByVal Srv As DBService.DBService)
+        Try
+            Dim Serializer As New XmlSerializer(GetType(ClassRctVou))
+            Dim stbuilder As New System.IO.StringWriter()
+            Serializer.Serialize(stbuilder, tblDataObj)
+            stbuilder.Close()
+            Dim blnCheck As Boolean
+            Srv.Url = m_URL
+            blnCheck = Srv.fbAddPDCIN(stbuilder.ToString, Det, m_Constring, ComputerName, "SERVICE_USER", "SERVICE_PASSWORD")
+            If blnCheck = False Then
+                MessageBox.Show("Not Saved")
+            End If
+        Catch
+            MsgBox(Err.Description)
+        End Try
+    End Sub
+
+    Public Sub GetPDCINVou(ByRef Vn As Double, ByVal Rctdata As ClassRctVou, ByRef Dt As DataTable, ByVal Srv As DBService.DBService)
+        Dim Dtset As New DataSet
+        Dim RsDet As New DataSet
+        Try
+            Srv.Url = m_URL
+            Dtset = Srv.fvGetPDCINVou(m_Constring, Vn, RsDet, ComputerName, "SERVICE_USER", "SERVICE_PASSWORD")
+            If Dtset.Tables(0).Rows.Count > 0 Then
+                FillHead(Dtset.Tables(0).Rows(0), Rctdata)
+                Rctdata.VouExists = True
+            Else
+                Rctdata.VouExists = False
+            End If
+            Dt = RsDet.Tables(0)
+        Catch ex As Exception
+            MessageBox.Show(ex.Message & Environment.NewLine)
+        End Try
+    End Sub
+
     Public Sub AddMPDCINVou(ByVal tblDataObj As ClassRctVou, ByVal Det As String, ByVal Srv As DBService.DBService)
         Try
             Dim Serializer As New XmlSerializer(GetType(ClassRctVou))

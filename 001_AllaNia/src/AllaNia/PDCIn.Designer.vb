@@ -1,0 +1,451 @@
+Namespace allaNia
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class PDCIn
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.Txtvou = New System.Windows.Forms.TextBox()
+        Me.LblBc = New System.Windows.Forms.TextBox()
+        Me.TxtNar = New System.Windows.Forms.TextBox()
+        Me.LblTotal = New System.Windows.Forms.TextBox()
+        Me.Label13 = New System.Windows.Forms.Label()
+        Me.Framain = New System.Windows.Forms.Panel()
+        Me.KtFlex1 = New AxProject1.AxKtFlex()
+        Me.Frasave = New System.Windows.Forms.Panel()
+        Me.CmdExit = New System.Windows.Forms.Button()
+        Me.CmdSave = New System.Windows.Forms.Button()
+        Me.LblError = New System.Windows.Forms.Label()
+        Me.LblBr = New System.Windows.Forms.Label()
+        Me.dtpdt = New System.Windows.Forms.DateTimePicker()
+        Me.TxtBc = New System.Windows.Forms.TextBox()
+        Me.LblCabank = New System.Windows.Forms.TextBox()
+        Me.TxtRem = New System.Windows.Forms.TextBox()
+        Me.Lblseqno = New System.Windows.Forms.Label()
+        Me.Label5 = New System.Windows.Forms.Label()
+        Me.Label7 = New System.Windows.Forms.Label()
+        Me.Label3 = New System.Windows.Forms.Label()
+        Me.TxtCode = New System.Windows.Forms.TextBox()
+        Me.DbService1 = New allaNia.DBService.DBService()
+        Me.PnlHeader = New System.Windows.Forms.Panel()
+        Me.BtnHeaderClose = New System.Windows.Forms.Button()
+        Me.BtnHeaderMax = New System.Windows.Forms.Button()
+        Me.BtnHeaderMin = New System.Windows.Forms.Button()
+        Me.Framain.SuspendLayout()
+        CType(Me.KtFlex1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.Frasave.SuspendLayout()
+        Me.PnlHeader.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.BackColor = System.Drawing.Color.Transparent
+        Me.Label1.Font = New System.Drawing.Font("Tahoma", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label1.ForeColor = System.Drawing.Color.White
+        Me.Label1.Location = New System.Drawing.Point(31, 29)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(60, 16)
+        Me.Label1.TabIndex = 28
+        Me.Label1.Text = "PDC In"
+        '
+        'Label2
+        '
+        Me.Label2.AutoSize = True
+        Me.Label2.BackColor = System.Drawing.Color.White
+        Me.Label2.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label2.ForeColor = System.Drawing.Color.Black
+        Me.Label2.Location = New System.Drawing.Point(39, 76)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(82, 17)
+        Me.Label2.TabIndex = 29
+        Me.Label2.Text = "Voucher No."
+        '
+        'Txtvou
+        '
+        Me.Txtvou.Font = New System.Drawing.Font("Segoe UI Semibold", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Txtvou.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.Txtvou.Location = New System.Drawing.Point(131, 22)
+        Me.Txtvou.Name = "Txtvou"
+        Me.Txtvou.Size = New System.Drawing.Size(115, 23)
+        Me.Txtvou.TabIndex = 0
+        '
+        'LblBc
+        '
+        Me.LblBc.Font = New System.Drawing.Font("Segoe UI Semibold", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LblBc.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.LblBc.Location = New System.Drawing.Point(443, 22)
+        Me.LblBc.Name = "LblBc"
+        Me.LblBc.ReadOnly = true
+        Me.LblBc.Size = New System.Drawing.Size(244, 23)
+        Me.LblBc.TabIndex = 2
+        Me.LblBc.TabStop = false
+        Me.LblBc.Visible = false
+        '
+        'TxtNar
+        '
+        Me.TxtNar.Font = New System.Drawing.Font("Segoe UI Semibold", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TxtNar.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.TxtNar.Location = New System.Drawing.Point(629, 382)
+        Me.TxtNar.MaxLength = 100
+        Me.TxtNar.Multiline = true
+        Me.TxtNar.Name = "TxtNar"
+        Me.TxtNar.Size = New System.Drawing.Size(409, 75)
+        Me.TxtNar.TabIndex = 30
+        '
+        'LblTotal
+        '
+        Me.LblTotal.Font = New System.Drawing.Font("Segoe UI Semibold", 11.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LblTotal.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.LblTotal.Location = New System.Drawing.Point(824, 346)
+        Me.LblTotal.Name = "LblTotal"
+        Me.LblTotal.ReadOnly = true
+        Me.LblTotal.Size = New System.Drawing.Size(214, 27)
+        Me.LblTotal.TabIndex = 50
+        Me.LblTotal.TabStop = false
+        Me.LblTotal.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'Label13
+        '
+        Me.Label13.AutoSize = True
+        Me.Label13.BackColor = System.Drawing.Color.White
+        Me.Label13.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label13.ForeColor = System.Drawing.Color.Black
+        Me.Label13.Location = New System.Drawing.Point(33, 57)
+        Me.Label13.Name = "Label13"
+        Me.Label13.Size = New System.Drawing.Size(80, 17)
+        Me.Label13.TabIndex = 29
+        Me.Label13.Text = "Bank"
+        '
+        'Framain
+        '
+        Me.Framain.BackColor = System.Drawing.Color.White
+        Me.Framain.Controls.Add(Me.KtFlex1)
+        Me.Framain.Controls.Add(Me.Frasave)
+        Me.Framain.Controls.Add(Me.LblError)
+        Me.Framain.Controls.Add(Me.Label13)
+        Me.Framain.Controls.Add(Me.LblBr)
+        Me.Framain.Controls.Add(Me.dtpdt)
+        Me.Framain.Controls.Add(Me.LblTotal)
+        Me.Framain.Controls.Add(Me.TxtNar)
+        Me.Framain.Controls.Add(Me.TxtBc)
+        Me.Framain.Controls.Add(Me.LblCabank)
+        Me.Framain.Controls.Add(Me.TxtRem)
+        Me.Framain.Controls.Add(Me.LblBc)
+        Me.Framain.Controls.Add(Me.Lblseqno)
+        Me.Framain.Controls.Add(Me.Label5)
+        Me.Framain.Controls.Add(Me.Label7)
+        Me.Framain.Controls.Add(Me.Label3)
+        Me.Framain.Controls.Add(Me.TxtCode)
+        Me.Framain.Controls.Add(Me.Txtvou)
+        Me.Framain.Location = New System.Drawing.Point(6, 53)
+        Me.Framain.Name = "Framain"
+        Me.Framain.Size = New System.Drawing.Size(1065, 541)
+        Me.Framain.TabIndex = 35
+        '
+        'KtFlex1
+        '
+        Me.KtFlex1.Enabled = true
+        Me.KtFlex1.Location = New System.Drawing.Point(36, 92)
+        Me.KtFlex1.Name = "KtFlex1"
+        Me.KtFlex1.Size = New System.Drawing.Size(1016, 225)
+        Me.KtFlex1.TabIndex = 30
+        '
+        'Frasave
+        '
+        Me.Frasave.BackColor = System.Drawing.Color.White
+        Me.Frasave.Controls.Add(Me.CmdExit)
+        Me.Frasave.Controls.Add(Me.CmdSave)
+        Me.Frasave.Location = New System.Drawing.Point(582, 478)
+        Me.Frasave.Name = "Frasave"
+        Me.Frasave.Size = New System.Drawing.Size(476, 53)
+        Me.Frasave.TabIndex = 268
+        '
+        'CmdExit
+        '
+        Me.CmdExit.BackColor = System.Drawing.Color.SlateGray
+        Me.CmdExit.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.CmdExit.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.CmdExit.ForeColor = System.Drawing.Color.White
+        Me.CmdExit.ImageAlign = System.Drawing.ContentAlignment.BottomRight
+        Me.CmdExit.Location = New System.Drawing.Point(384, 6)
+        Me.CmdExit.Name = "CmdExit"
+        Me.CmdExit.Size = New System.Drawing.Size(86, 42)
+        Me.CmdExit.TabIndex = 67
+        Me.CmdExit.Text = "&Close"
+        Me.CmdExit.UseVisualStyleBackColor = false
+        '
+        'CmdSave
+        '
+        Me.CmdSave.BackColor = System.Drawing.Color.SlateGray
+        Me.CmdSave.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.CmdSave.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.CmdSave.ForeColor = System.Drawing.Color.White
+        Me.CmdSave.ImageAlign = System.Drawing.ContentAlignment.BottomRight
+        Me.CmdSave.Location = New System.Drawing.Point(111, 6)
+        Me.CmdSave.Name = "CmdSave"
+        Me.CmdSave.Size = New System.Drawing.Size(86, 42)
+        Me.CmdSave.TabIndex = 64
+        Me.CmdSave.Text = "&Save"
+        Me.CmdSave.UseVisualStyleBackColor = false
+        '
+        'LblError
+        '
+        Me.LblError.AutoSize = True
+        Me.LblError.Font = New System.Drawing.Font("Times New Roman", 12.0!, CType((System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Italic), System.Drawing.FontStyle), System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LblError.ForeColor = System.Drawing.Color.Red
+        Me.LblError.Location = New System.Drawing.Point(532, 261)
+        Me.LblError.Name = "LblError"
+        Me.LblError.Size = New System.Drawing.Size(0, 19)
+        Me.LblError.TabIndex = 267
+        Me.LblError.Visible = false
+        '
+        'LblBr
+        '
+        Me.LblBr.AutoSize = True
+        Me.LblBr.BackColor = System.Drawing.Color.White
+        Me.LblBr.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LblBr.ForeColor = System.Drawing.Color.Black
+        Me.LblBr.Location = New System.Drawing.Point(289, 27)
+        Me.LblBr.Name = "LblBr"
+        Me.LblBr.Size = New System.Drawing.Size(50, 17)
+        Me.LblBr.TabIndex = 29
+        Me.LblBr.Text = "Branch"
+        Me.LblBr.Visible = false
+        '
+        'dtpdt
+        '
+        Me.dtpdt.CalendarFont = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.dtpdt.Font = New System.Drawing.Font("Segoe UI Semibold", 9.0!, System.Drawing.FontStyle.Bold)
+        Me.dtpdt.Format = System.Windows.Forms.DateTimePickerFormat.[Short]
+        Me.dtpdt.Location = New System.Drawing.Point(824, 21)
+        Me.dtpdt.Name = "dtpdt"
+        Me.dtpdt.Size = New System.Drawing.Size(115, 23)
+        Me.dtpdt.TabIndex = 3
+        '
+        'TxtBc
+        '
+        Me.TxtBc.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.TxtBc.Font = New System.Drawing.Font("Segoe UI Semibold", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TxtBc.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.TxtBc.Location = New System.Drawing.Point(345, 22)
+        Me.TxtBc.MaxLength = 3
+        Me.TxtBc.Name = "TxtBc"
+        Me.TxtBc.Size = New System.Drawing.Size(95, 23)
+        Me.TxtBc.TabIndex = 1
+        Me.TxtBc.Visible = false
+        '
+        'LblCabank
+        '
+        Me.LblCabank.Font = New System.Drawing.Font("Segoe UI Semibold", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LblCabank.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.LblCabank.Location = New System.Drawing.Point(248, 53)
+        Me.LblCabank.Name = "LblCabank"
+        Me.LblCabank.ReadOnly = true
+        Me.LblCabank.Size = New System.Drawing.Size(244, 23)
+        Me.LblCabank.TabIndex = 5
+        Me.LblCabank.TabStop = false
+        '
+        'TxtRem
+        '
+        Me.TxtRem.Font = New System.Drawing.Font("Segoe UI Semibold", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TxtRem.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.TxtRem.Location = New System.Drawing.Point(824, 51)
+        Me.TxtRem.MaxLength = 25
+        Me.TxtRem.Name = "TxtRem"
+        Me.TxtRem.Size = New System.Drawing.Size(214, 23)
+        Me.TxtRem.TabIndex = 6
+        '
+        'Lblseqno
+        '
+        Me.Lblseqno.AutoSize = True
+        Me.Lblseqno.BackColor = System.Drawing.Color.White
+        Me.Lblseqno.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Lblseqno.ForeColor = System.Drawing.Color.Black
+        Me.Lblseqno.Location = New System.Drawing.Point(763, 352)
+        Me.Lblseqno.Name = "Lblseqno"
+        Me.Lblseqno.Size = New System.Drawing.Size(37, 17)
+        Me.Lblseqno.TabIndex = 29
+        Me.Lblseqno.Text = "Total"
+        '
+        'Label5
+        '
+        Me.Label5.AutoSize = True
+        Me.Label5.BackColor = System.Drawing.Color.White
+        Me.Label5.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label5.ForeColor = System.Drawing.Color.Black
+        Me.Label5.Location = New System.Drawing.Point(624, 352)
+        Me.Label5.Name = "Label5"
+        Me.Label5.Size = New System.Drawing.Size(66, 17)
+        Me.Label5.TabIndex = 29
+        Me.Label5.Text = "Narration"
+        '
+        'Label7
+        '
+        Me.Label7.AutoSize = True
+        Me.Label7.BackColor = System.Drawing.Color.White
+        Me.Label7.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label7.ForeColor = System.Drawing.Color.Black
+        Me.Label7.Location = New System.Drawing.Point(745, 55)
+        Me.Label7.Name = "Label7"
+        Me.Label7.Size = New System.Drawing.Size(60, 17)
+        Me.Label7.TabIndex = 29
+        Me.Label7.Text = "Remarks"
+        '
+        'Label3
+        '
+        Me.Label3.AutoSize = True
+        Me.Label3.BackColor = System.Drawing.Color.White
+        Me.Label3.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label3.ForeColor = System.Drawing.Color.Black
+        Me.Label3.Location = New System.Drawing.Point(748, 25)
+        Me.Label3.Name = "Label3"
+        Me.Label3.Size = New System.Drawing.Size(36, 17)
+        Me.Label3.TabIndex = 29
+        Me.Label3.Text = "Date"
+        '
+        'TxtCode
+        '
+        Me.TxtCode.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.TxtCode.Font = New System.Drawing.Font("Segoe UI Semibold", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.TxtCode.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.TxtCode.Location = New System.Drawing.Point(131, 53)
+        Me.TxtCode.MaxLength = 15
+        Me.TxtCode.Name = "TxtCode"
+        Me.TxtCode.Size = New System.Drawing.Size(114, 23)
+        Me.TxtCode.TabIndex = 4
+        '
+        'PnlHeader
+        '
+        Me.PnlHeader.BackColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.PnlHeader.Controls.Add(Me.BtnHeaderClose)
+        Me.PnlHeader.Controls.Add(Me.BtnHeaderMax)
+        Me.PnlHeader.Controls.Add(Me.BtnHeaderMin)
+        Me.PnlHeader.Dock = System.Windows.Forms.DockStyle.Top
+        Me.PnlHeader.Location = New System.Drawing.Point(0, 0)
+        Me.PnlHeader.Name = "PnlHeader"
+        Me.PnlHeader.Size = New System.Drawing.Size(1076, 19)
+        Me.PnlHeader.TabIndex = 270
+        '
+        'BtnHeaderClose
+        '
+        Me.BtnHeaderClose.BackColor = System.Drawing.Color.Maroon
+        Me.BtnHeaderClose.FlatAppearance.BorderColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.BtnHeaderClose.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.BtnHeaderClose.Font = New System.Drawing.Font("Segoe UI", 11.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.BtnHeaderClose.ForeColor = System.Drawing.Color.Black
+        Me.BtnHeaderClose.ImageAlign = System.Drawing.ContentAlignment.BottomRight
+        Me.BtnHeaderClose.Location = New System.Drawing.Point(1048, 2)
+        Me.BtnHeaderClose.Name = "BtnHeaderClose"
+        Me.BtnHeaderClose.Size = New System.Drawing.Size(23, 14)
+        Me.BtnHeaderClose.TabIndex = 33
+        Me.BtnHeaderClose.TabStop = false
+        Me.BtnHeaderClose.UseVisualStyleBackColor = false
+        '
+        'BtnHeaderMax
+        '
+        Me.BtnHeaderMax.BackColor = System.Drawing.Color.Olive
+        Me.BtnHeaderMax.FlatAppearance.BorderColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.BtnHeaderMax.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.BtnHeaderMax.Font = New System.Drawing.Font("Segoe UI Semibold", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.BtnHeaderMax.ForeColor = System.Drawing.Color.White
+        Me.BtnHeaderMax.ImageAlign = System.Drawing.ContentAlignment.BottomRight
+        Me.BtnHeaderMax.Location = New System.Drawing.Point(1019, 2)
+        Me.BtnHeaderMax.Name = "BtnHeaderMax"
+        Me.BtnHeaderMax.Size = New System.Drawing.Size(23, 14)
+        Me.BtnHeaderMax.TabIndex = 32
+        Me.BtnHeaderMax.TabStop = false
+        Me.BtnHeaderMax.UseVisualStyleBackColor = false
+        '
+        'BtnHeaderMin
+        '
+        Me.BtnHeaderMin.BackColor = System.Drawing.Color.Teal
+        Me.BtnHeaderMin.FlatAppearance.BorderColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
+        Me.BtnHeaderMin.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.BtnHeaderMin.Font = New System.Drawing.Font("Segoe UI Semibold", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.BtnHeaderMin.ForeColor = System.Drawing.Color.White
+        Me.BtnHeaderMin.ImageAlign = System.Drawing.ContentAlignment.BottomRight
+        Me.BtnHeaderMin.Location = New System.Drawing.Point(990, 2)
+        Me.BtnHeaderMin.Name = "BtnHeaderMin"
+        Me.BtnHeaderMin.Size = New System.Drawing.Size(23, 14)
+        Me.BtnHeaderMin.TabIndex = 32
+        Me.BtnHeaderMin.TabStop = false
+        Me.BtnHeaderMin.UseVisualStyleBackColor = false
+        '
+        'PDCIn
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.BackColor = System.Drawing.Color.SlateGray
+        Me.CausesValidation = false
+        Me.ClientSize = New System.Drawing.Size(1076, 599)
+        Me.Controls.Add(Me.PnlHeader)
+        Me.Controls.Add(Me.Label2)
+        Me.Controls.Add(Me.Label1)
+        Me.Controls.Add(Me.Framain)
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
+        Me.KeyPreview = true
+        Me.Name = "PDCIn"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "PDC In"
+        Me.Framain.ResumeLayout(false)
+        Me.Framain.PerformLayout
+        CType(Me.KtFlex1, System.ComponentModel.ISupportInitialize).EndInit
+        Me.Frasave.ResumeLayout(false)
+        Me.PnlHeader.ResumeLayout(false)
+        Me.ResumeLayout(false)
+        Me.PerformLayout
+
+    End Sub
+
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Txtvou As System.Windows.Forms.TextBox
+    Friend WithEvents LblBc As System.Windows.Forms.TextBox
+    Friend WithEvents TxtNar As System.Windows.Forms.TextBox
+    Friend WithEvents LblTotal As System.Windows.Forms.TextBox
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents Framain As System.Windows.Forms.Panel
+    Friend WithEvents KtFlex1 As AxProject1.AxKtFlex
+    Friend WithEvents Frasave As System.Windows.Forms.Panel
+    Friend WithEvents CmdExit As System.Windows.Forms.Button
+    Friend WithEvents CmdSave As System.Windows.Forms.Button
+    Friend WithEvents LblError As System.Windows.Forms.Label
+    Friend WithEvents LblBr As System.Windows.Forms.Label
+    Friend WithEvents dtpdt As System.Windows.Forms.DateTimePicker
+    Friend WithEvents TxtBc As System.Windows.Forms.TextBox
+    Friend WithEvents LblCabank As System.Windows.Forms.TextBox
+    Friend WithEvents TxtRem As System.Windows.Forms.TextBox
+    Friend WithEvents Lblseqno As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents TxtCode As System.Windows.Forms.TextBox
+    Friend WithEvents DbService1 As allaNia.DBService.DBService
+    Friend WithEvents PnlHeader As System.Windows.Forms.Panel
+    Friend WithEvents BtnHeaderClose As System.Windows.Forms.Button
+    Friend WithEvents BtnHeaderMax As System.Windows.Forms.Button
+    Friend WithEvents BtnHeaderMin As System.Windows.Forms.Button
+End Class
+End Namespace
