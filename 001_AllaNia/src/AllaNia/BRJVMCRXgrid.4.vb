@@ -413,11 +413,11 @@ Partial Public Class BRJVMCRXgrid
 
                 Editing = True
                 ' When m_Editvoucher is zero, existing vouchers stay read-only. Otherwise saving
-                ' follows m_MPvRight.
+                ' follows m_MJvCrRight, the right of this voucher.
                 If m_Editvoucher = 0 Then
                     CmdSave.Enabled = False
                 Else
-                    CmdSave.Enabled = m_MPvRight
+                    CmdSave.Enabled = m_MJvCrRight
                 End If
             End If
 

@@ -286,11 +286,11 @@ Partial Public Class BRJVMDRXgrid
 
                 Editing = True
                 ' When m_Editvoucher is zero, existing vouchers stay read-only. Otherwise saving
-                ' follows m_MPvRight.
+                ' follows m_MJvDrRight, the right of this voucher.
                 If m_Editvoucher = 0 Then
                     CmdSave.Enabled = False
                 Else
-                    CmdSave.Enabled = m_MPvRight
+                    CmdSave.Enabled = m_MJvDrRight
                 End If
             End If
 

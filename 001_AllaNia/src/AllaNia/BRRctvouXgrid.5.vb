@@ -39,11 +39,11 @@ Partial Public Class BRRctvouXgrid
                 End If
                 Editing = True
                 ' When m_Editvoucher is 0, existing vouchers open read-only; otherwise saving
-                ' depends on m_MPvRight.
+                ' depends on m_MRvRight, the right of this voucher.
                 If m_Editvoucher = 0 Then
                     CmdSave.Enabled = False
                 Else
-                    CmdSave.Enabled = m_MPvRight
+                    CmdSave.Enabled = m_MRvRight
                 End If
             End If
             scatter()
