@@ -11,7 +11,7 @@ Partial Public Class BRJVMCRXgrid
     Private Acdata As New ClassAcmas, Brdata As New ClassBrmas, BrdataFn As New ClassBrmasFn, AcdataFn As New ClassAcmasFn, _
             Profitdata As New ClassPrmas, ProfitDataFn As New ClassPrmasFn
 
-    Private Sub GridView2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub GridView2_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles GridView2.KeyDown
         Try
             If e.KeyCode = Keys.Left Then
                 ' Left sets the view's Tag to "Y" and Enter clears it, so Tag records whether Left
@@ -143,7 +143,7 @@ AcLookup:
     ''' those limits. For example, a 130-character remark keeps characters 1 to 100. The value is
     ''' written to the focused row.
     ''' </summary>
-    Private Sub GridView2_CustomColumnDisplayText(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.CustomColumnDisplayTextEventArgs)
+    Private Sub GridView2_CustomColumnDisplayText(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.CustomColumnDisplayTextEventArgs) Handles GridView2.CustomColumnDisplayText
         Try
             If e.Column.Name = "colRemark" Then
                 If Len(Trim(RnullS(e.Value))) > 100 Then
@@ -159,7 +159,7 @@ AcLookup:
 
         End Try
     End Sub
-    Private Sub GridView2_CustomDrawCell(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.RowCellCustomDrawEventArgs)
+    Private Sub GridView2_CustomDrawCell(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.RowCellCustomDrawEventArgs) Handles GridView2.CustomDrawCell
         If e.Column.VisibleIndex = 0 Then
             ' The first visible column shows a 1-based row number. Negative handles, such as group
             ' and new-item rows, keep their own text.

@@ -16,7 +16,7 @@ Partial Public Class BRJVMCRXgrid
     ''' through TxtPc. A pick replaces the cell value. An empty pick clears the cell and rejects the
     ''' edit, so focus stays in the cell.
     ''' </summary>
-    Private Sub GridView2_ValidatingEditor(ByVal sender As System.Object, ByVal e As DevExpress.XtraEditors.Controls.BaseContainerValidateEditorEventArgs)
+    Private Sub GridView2_ValidatingEditor(ByVal sender As System.Object, ByVal e As DevExpress.XtraEditors.Controls.BaseContainerValidateEditorEventArgs) Handles GridView2.ValidatingEditor
 
         Dim BilAmt As Double = 0
         Try
@@ -177,7 +177,7 @@ Partial Public Class BRJVMCRXgrid
             Lblgridbal.Visible = False
         End If
     End Sub
-    Private Sub DgvOut_CellLeave(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DgvOut_CellLeave(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DgvOut.CellLeave
         Try
 
         Catch ex As Exception
@@ -185,7 +185,7 @@ Partial Public Class BRJVMCRXgrid
         End Try
     End Sub
 
-    Private Sub DgvOut_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DgvOut_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DgvOut.CellValueChanged
         Try
             ' Only a change in the column at index 6 recomputes amounts. Ticking a bill sets its
             ' adjusted amount to the full bill amount. Unticking clears both the adjusted and the
@@ -204,7 +204,7 @@ Partial Public Class BRJVMCRXgrid
         End Try
 
     End Sub
-    Private Sub DgvOut_DataError(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewDataErrorEventArgs)
+    Private Sub DgvOut_DataError(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewDataErrorEventArgs) Handles DgvOut.DataError
         Try
         Catch ex As Exception
         End Try
@@ -214,7 +214,7 @@ Partial Public Class BRJVMCRXgrid
     ''' Escape hides the outstanding-bill panel and re-enables the main and save panels. It returns
     ''' focus to the grid and sets Esc to record that the list was left this way.
     ''' </summary>
-    Private Sub DgvOut_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub DgvOut_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DgvOut.KeyDown
         If e.KeyCode = Keys.Escape Then
             Esc = True
             Framain.Enabled = True
@@ -230,7 +230,7 @@ Partial Public Class BRJVMCRXgrid
     ''' A click toggles the current bill's selection. Selecting fills adjamt from billamt,
     ''' deselecting zeroes adjamt and disamt, and the column totals are then recalculated.
     ''' </summary>
-    Private Sub DgvOut_MouseClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub DgvOut_MouseClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles DgvOut.MouseClick
         Try
 
             If rnull(DgvOut.Rows(DgvOut.CurrentRow.Index).Cells("Select").Value) = True Then
@@ -249,7 +249,7 @@ Partial Public Class BRJVMCRXgrid
     ''' <summary>
     ''' A double click does the same toggle, reading Select as the text "True".
     ''' </summary>
-    Private Sub DgvOut_MouseDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub DgvOut_MouseDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles DgvOut.MouseDoubleClick
         Try
             If RnullS(DgvOut.Rows(DgvOut.CurrentRow.Index).Cells("Select").Value) = "True" Then
                 DgvOut.Rows(DgvOut.CurrentRow.Index).Cells("Select").Value = False

@@ -55,6 +55,29 @@ Partial Public Class BRJVMCRXgrid
 
     End Sub
 
+    Private Sub CmdSave_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CmdSave.Click
+        Try
+            Call Calc_Total()
+            If Len(Trim(TxtBc.Text)) = 0 Then MessageBox.Show("Branch  Blank ! Cannot Save") : Exit Sub
+            If Not Editing And Val(LblTotal.Text) = 0 And Len(Trim(RnullS(GridView2.GetRowCellValue(0, "AcCode")))) = 0 Then
+                Txtvou.Focus() : Exit Sub
+            End If
+            If Not (m_Backdays = 0) AndAlso (Format(dtpdt.Value, "yyyyMMdd") < Format(DateAdd(DateInterval.Day, (m_Backdays - 1) * -1, m_Date), "yyyyMMdd") Or Format(dtpdt.Value, "yyyyMMdd") > Format(m_Date, "yyyyMMdd")) Then
+                MsgBox("Date out of range") : Exit Sub
+            End If
+            If Len(Trim(TxtCode.Text)) = 0 Then MessageBox.Show("Code Blank ! Cannot Save") : Exit Sub
+            For Ro As Integer = 0 To GridView2.DataRowCount - 1
+                If ((Trim(RnullS(GridView2.GetRowCellValue(Ro, "AcCode"))) <> "")) Then
+                    If Len(Trim(RnullS(GridView2.GetRowCellValue(Ro, "Branch")))) = 0 Then
+                        MsgBox("No Branch Code Entered for Serial No. " & RnullS(GridView2.GetRowCellValue(Ro, "Sn"))) : Exit Sub
+                    End If
+                End If
+            Next Ro
+            CmdSave.Enabled = False
+            Call SaveData() : ClearAll() : Txtvou.Focus()
+        Catch : End Try
+    End Sub
+
     Private Sub SaveData()
         Try
 
