@@ -1,4 +1,3 @@
-Imports System.Windows
 Imports allaNia.DBService
 
 Namespace allaNia
@@ -326,11 +325,11 @@ ext:
         End Try
     End Sub
 
-    Private Sub CmdExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CmdExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdExit.Click
         Me.Close()
     End Sub
 
-    Private Sub Txtvou_GotFocus(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub Txtvou_GotFocus(ByVal sender As Object, ByVal e As EventArgs) Handles Txtvou.GotFocus
         Try
             ClearAll()
             ' ClearAll has just filled in the next voucher number. That value becomes LastVou, the
@@ -352,7 +351,7 @@ ext:
         End Try
     End Sub
 
-    Private Sub Txtvou_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+    Private Sub Txtvou_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Txtvou.Validating
         Try
             ' Validation is skipped when an exit button has focus, so the form can close even with
             ' an invalid entry.
@@ -394,7 +393,7 @@ ext:
         End Try
     End Sub
 
-    Private Sub dtpdt_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+    Private Sub dtpdt_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles dtpdt.Validating
         Try
             If (CmdExit.Focused = True) Or (BtnHeaderClose.Focused) Then
                 Exit Sub
@@ -425,7 +424,7 @@ ext:
         End Try
     End Sub
 
-    Private Sub ColGrid_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs)
+    Private Sub ColGrid_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs) Handles ColGrid.CellEndEdit
         Calc_Coltotal()
     End Sub
 End Class

@@ -4,37 +4,37 @@ Partial Public Class BRJvouCedit
 
 #Region " Move Form "
 
-    Private Sub BtnHeaderMin_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnHeaderMin_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnHeaderMin.Click
         WindowState = FormWindowState.Minimized
     End Sub
 
-    Private Sub BtnHeaderMax_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnHeaderMax_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnHeaderMax.Click
         WindowState = FormWindowState.Maximized
     End Sub
 
 
-    Private Sub BtnHeaderClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnHeaderClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnHeaderClose.Click
         Dispose()
     End Sub
 
-    Private Sub PnlAcMas_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub PnlAcMas_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PnlHeader.MouseDown
         drag = True
         ' The offset keeps the form's grab point under the cursor while it is dragged.
         mousex = Windows.Forms.Cursor.Position.X - Left
         mousey = Windows.Forms.Cursor.Position.Y - Top
 
     End Sub
-    Private Sub PnlAcMas_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub PnlAcMas_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PnlHeader.MouseMove
         If drag Then
             Left = Windows.Forms.Cursor.Position.X - mousex
             Top = Windows.Forms.Cursor.Position.Y - mousey
         End If
 
     End Sub
-    Private Sub PnlAcMas_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub PnlAcMas_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PnlHeader.MouseUp
         drag = False
     End Sub
-    Private Sub ColGrid_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub ColGrid_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles ColGrid.CellContentClick
 
     End Sub
 #End Region
@@ -46,7 +46,7 @@ Partial Public Class BRJvouCedit
     ''' Runs as a grid cell is committed and dispatches on the column: 5 recalculates totals, 9 is
     ''' the profit centre, 3 the branch and 1 the account. Other columns pass without checks.
     ''' </summary>
-    Private Sub KtFlex1_KtValidate(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub KtFlex1_KtValidate(ByVal sender As Object, ByVal e As System.EventArgs) Handles KtFlex1.KtValidate
         Dim dtData As New DataTable
         If KtFlex1.Col = 5 Then
 
@@ -176,7 +176,7 @@ Partial Public Class BRJvouCedit
     ''' The cursor stays in column 1 until an account is entered, then in column 3 until a branch is
     ''' entered. The account check runs first.
     ''' </summary>
-    Private Sub KtFlex1_RowColChange(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub KtFlex1_RowColChange(ByVal sender As Object, ByVal e As System.EventArgs) Handles KtFlex1.RowColChange
 
         If KtFlex1.Col >= 1 And Len(Trim(RnullS(KtFlex1.TextMatrix(KtFlex1.Row, 1)))) = 0 Then
             KtFlex1.Col = 1
@@ -186,7 +186,7 @@ Partial Public Class BRJvouCedit
             KtFlex1.Col = 3
         End If
     End Sub
-    Private Sub ChkBalanc_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ChkBalanc_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChkBalanc.CheckedChanged
         If ChkBalanc.Checked = True Then
             LblCashbal.Visible = True
             Lblgridbal.Visible = True

@@ -60,7 +60,7 @@ Partial Public Class BRJvouCedit
         Catch : End Try
     End Sub
 
-    Private Sub TxtCode_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+    Private Sub TxtCode_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtCode.Validating
         Try
             If CmdExit.Focused Or BtnHeaderClose.Focused Then Exit Sub
             If Len(Trim(TxtCode.Text)) = 0 Then e.Cancel = True : Exit Sub
@@ -77,7 +77,7 @@ Partial Public Class BRJvouCedit
         End Try
     End Sub
 
-    Private Sub TxtBc_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+    Private Sub TxtBc_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtBc.Validating
         Try
             If CmdExit.Focused Or BtnHeaderClose.Focused Then Exit Sub
             If Len(Trim(TxtBc.Text)) = 0 Then e.Cancel = True : Exit Sub

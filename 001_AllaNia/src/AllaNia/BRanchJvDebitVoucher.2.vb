@@ -11,14 +11,14 @@ Partial Public Class BRanchJvDebitVoucher
     Dim mousex As Integer
     Dim mousey As Integer
     Private Clb As Double
-    Private Acdata As ClassAcmas
-    Private Brdata As ClassBrmas
-    Private BrdataFn As ClassBrmasFn
-    Private AcdataFn As ClassAcmasFn
-    Private Profitdata As ClassPrmas
-    Private ProfitDataFn As ClassPrmasFn
+    Private Acdata As New ClassAcmas
+    Private Brdata As New ClassBrmas
+    Private BrdataFn As New ClassBrmasFn
+    Private AcdataFn As New ClassAcmasFn
+    Private Profitdata As New ClassPrmas
+    Private ProfitDataFn As New ClassPrmasFn
 
-    Private Sub KtFlex1_KtValidate(sender As Object, e As EventArgs)
+    Private Sub KtFlex1_KtValidate(sender As Object, e As EventArgs) Handles KtFlex1.KtValidate
         Dim dtbl As New DataTable
         If KtFlex1.Col = 5 Then Calc_Total()
 
@@ -120,7 +120,7 @@ Partial Public Class BRanchJvDebitVoucher
 
         End If
     End Sub
-    Private Sub KtFlex1_RowColChange(sender As Object, e As EventArgs)
+    Private Sub KtFlex1_RowColChange(sender As Object, e As EventArgs) Handles KtFlex1.RowColChange
         ' Keeps the cursor in column 1 until the row has an account, then in column 3 until it has
         ' a branch.
         If KtFlex1.Col >= 1 And Len(Trim(RnullS(KtFlex1.TextMatrix(KtFlex1.Row, 1)))) = 0 Then
@@ -130,19 +130,19 @@ Partial Public Class BRanchJvDebitVoucher
             KtFlex1.Col = 3
         End If
     End Sub
-    Private Sub BtnHeaderMin_Click(sender As Object, e As EventArgs)
+    Private Sub BtnHeaderMin_Click(sender As Object, e As EventArgs) Handles BtnHeaderMin.Click
         Me.WindowState = FormWindowState.Minimized
     End Sub
 
-    Private Sub BtnHeaderMax_Click(sender As Object, e As EventArgs)
+    Private Sub BtnHeaderMax_Click(sender As Object, e As EventArgs) Handles BtnHeaderMax.Click
         Me.WindowState = FormWindowState.Maximized
     End Sub
 
-    Private Sub BtnHeaderClose_Click(sender As Object, e As EventArgs)
+    Private Sub BtnHeaderClose_Click(sender As Object, e As EventArgs) Handles BtnHeaderClose.Click
         Me.Dispose()
     End Sub
 
-    Private Sub PnlAcMas_MouseDown(sender As Object, e As MouseEventArgs)
+    Private Sub PnlAcMas_MouseDown(sender As Object, e As MouseEventArgs) Handles PnlHeader.MouseDown
         drag = True
         ' Stores the cursor's offset from the form's corner, so the form moves with the cursor
         ' without jumping.
@@ -151,19 +151,19 @@ Partial Public Class BRanchJvDebitVoucher
 
     End Sub
 
-    Private Sub PnlAcMas_MouseMove(sender As Object, e As MouseEventArgs)
+    Private Sub PnlAcMas_MouseMove(sender As Object, e As MouseEventArgs) Handles PnlHeader.MouseMove
         If drag = True Then
             Me.Left = Windows.Forms.Cursor.Position.X - mousex
             Me.Top = Windows.Forms.Cursor.Position.Y - mousey
         End If
     End Sub
 
-    Private Sub PnlAcMas_MouseUp(sender As Object, e As MouseEventArgs)
+    Private Sub PnlAcMas_MouseUp(sender As Object, e As MouseEventArgs) Handles PnlHeader.MouseUp
         drag = False
     End Sub
 
 
-    Private Sub ChkBalanc_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ChkBalanc_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChkBalanc.CheckedChanged
         If ChkBalanc.Checked = True Then
             LblCashbal.Visible = True
             Lblgridbal.Visible = True

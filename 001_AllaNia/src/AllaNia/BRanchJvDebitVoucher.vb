@@ -4,10 +4,10 @@ Partial Public Class BRanchJvDebitVoucher
 
     Dim Esc As Boolean
     Dim Editing As Boolean
-    Private RctData As ClassPayVou                             'Class Instance
-    Private RctDataFn As ClassPayVouFn
-    Dim SpDt As DataTable
-    Private Pbilldt, RtcColDt As DataTable
+    Private RctData As New ClassPayVou                             'Class Instance
+    Private RctDataFn As New ClassPayVouFn
+    Dim SpDt As New DataTable
+    Private Pbilldt As New DataTable, RtcColDt As New DataTable
     Private LastVou As Double
 
     Friend WithEvents Txtvou As System.Windows.Forms.TextBox
@@ -325,6 +325,29 @@ Nxt:
         End Try
     End Sub
 
+    Private Sub BRanchJvDebitVoucher_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Try
+            FraCol.BringToFront()
+            CmdSave.Enabled = m_MJvDrRight
+            DbService1.Url = m_URL
+            TxtBc.Text = m_DefaultBranch
+            LblBc.Text = "" : TxtCode.Text = "" : LblCabank.Text = ""
+            If m_Sysc.BranchAccounting Then
+                LblBc.Visible = True : TxtBc.Visible = True : LblBr.Visible = True
+                If Len(Trim(m_BranchCode)) Then
+                    TxtBc.ReadOnly = True : TxtBc.Text = m_BranchCode
+                    BrdataFn.GetBrmas(TxtBc.Text, Brdata, DbService1) : LblBc.Text = Brdata.Brnm
+                    TxtBc.TabStop = False
+                End If
+                If Len(Trim(m_UserBranch)) Then TxtBc.Enabled = False
+            Else
+                TxtBc.Text = m_DefaultBranch
+            End If
+            TxtBc_Validating(Me, Nothing)
+            ClearColgrid() : ClearFlex()
+        Catch : End Try
+    End Sub
+
     Public Sub ClearAll()
         Try
             CmdSave.Enabled = m_MJvDrRight
@@ -342,14 +365,14 @@ Nxt:
         End Try
     End Sub
 
-    Private Sub CmdExit_Click(sender As Object, e As EventArgs)
+    Private Sub CmdExit_Click(sender As Object, e As EventArgs) Handles CmdExit.Click
         Me.Close()
     End Sub
 
     ''' <summary>
     ''' Every visit to the number field resets the form.
     ''' </summary>
-    Private Sub Txtvou_GotFocus(sender As Object, e As EventArgs)
+    Private Sub Txtvou_GotFocus(sender As Object, e As EventArgs) Handles Txtvou.GotFocus
         Try
             ClearAll()
             If Val(Txtvou.Text) = 0 Then Txtvou.Text = 1
@@ -363,7 +386,7 @@ Nxt:
         End Try
     End Sub
 
-    Private Sub Txtvou_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs)
+    Private Sub Txtvou_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles Txtvou.Validating
         Try
             ' Lets the user close the form without entering a valid number.
             If CmdExit.Focused Or BtnHeaderClose.Focused Then Exit Sub
@@ -393,7 +416,7 @@ Nxt:
 
     End Sub
 
-    Private Sub dtpdt_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs)
+    Private Sub dtpdt_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles dtpdt.Validating
         Try
             If CmdExit.Focused Or BtnHeaderClose.Focused Then Exit Sub
             ' The date must lie within the accounting year and also within the entry window.
@@ -408,12 +431,12 @@ Nxt:
         End Try
     End Sub
 
-    Private Sub ColGrid_CellEndEdit(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub ColGrid_CellEndEdit(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles ColGrid.CellEndEdit
         ' The totals and ticks are refreshed after every cell edit.
         Calc_Coltotal()
     End Sub
 
-    Private Sub TxtCode_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+    Private Sub TxtCode_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtCode.Validating
 
         Dim CshBal As Double = 0
         Try
@@ -432,7 +455,7 @@ Nxt:
         Catch : End Try
     End Sub
 
-    Private Sub TxtBc_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+    Private Sub TxtBc_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtBc.Validating
 
         Try
             If CmdExit.Focused = True Or BtnHeaderClose.Focused = True Then Exit Sub
