@@ -452,27 +452,9 @@ Partial Public Class MainFormOLD
         M.Show()
     End Sub
 
-    ' from MainFormOLD.4.vb: CombopackNew
-    Private Sub ComboPackEntryToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboPackEntryToolStripMenuItem.Click
-        Dim M As New CombopackNew
-        M.MdiParent = Me
-        M.Show()
-    End Sub
-
     ' from MainFormOLD.4.vb: SalRegDet
     Private Sub BillWiseSalesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BillWiseSalesToolStripMenuItem.Click
         Dim M As New SalRegDet
-        M.MdiParent = Me
-        M.Show()
-    End Sub
-
-    ' from MainFormOLD.4.vb: DispatchMaster
-    ''' <summary>
-    ''' Delivery_Master and Delivery_Entry open separate forms, DispatchMaster and DispatchUpdater,
-    ''' one new instance per click.
-    ''' </summary>
-    Private Sub Delivery_Master_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Delivery_Master.Click
-        Dim M As New DispatchMaster
         M.MdiParent = Me
         M.Show()
     End Sub
@@ -512,13 +494,6 @@ Partial Public Class MainFormOLD
         Newtranregfrm.Show()
     End Sub
 
-    ' from MainFormOLD.5.vb: Location
-    Private Sub Location_Master_Click(sender As Object, e As EventArgs) Handles Location_Master.Click
-        Dim newloc As New Location
-        newloc.MdiParent = Me
-        newloc.Show()
-    End Sub
-
     ' from MainFormOLD.5.vb: Locissue
     Private Sub Location_Issue_Click(sender As Object, e As EventArgs) Handles Location_Issue.Click
         Dim newiss As New Locissue
@@ -540,27 +515,11 @@ Partial Public Class MainFormOLD
         New_Month_Wise_Sales.Show()
     End Sub
 
-    ' from MainFormOLD.5.vb: SDOUTNew
-    Private Sub Ledger_Outstanding_Click(sender As Object, e As EventArgs) Handles Ledger_Outstanding.Click
-        ' Ledger outstanding and age-wise outstanding open separate forms, SDOUTNew and AgeOutNew,
-        ' and share no state through this window.
-        Dim new_ledg_outst As New SDOUTNew()
-        new_ledg_outst.MdiParent = Me
-        new_ledg_outst.Show()
-    End Sub
-
     ' from MainFormOLD.5.vb: JobStockStatement
     Private Sub JobToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles JobToolStripMenuItem.Click
         Dim job As New JobStockStatement
         job.MdiParent = Me
         job.Show()
-    End Sub
-
-    ' from MainFormOLD.5.vb: RTCont
-    Private Sub Rate_Contract_Click(sender As Object, e As EventArgs) Handles Rate_Contract.Click
-        Dim new_contfrm As New RTCont()
-        new_contfrm.MdiParent = Me
-        new_contfrm.Show()
     End Sub
 
     ' from MainFormOLD.5.vb: PDCSetting
@@ -601,49 +560,6 @@ Partial Public Class MainFormOLD
         new_gp_cus_frm.Show()
     End Sub
 
-    ' from MainFormOLD.5.vb: DashBoardFrm
-    Private Sub DashBoardToolStripMenuItem_Click(sender As Object, e As EventArgs)
-        Dim new_dash_frm As New DashBoardFrm()
-        new_dash_frm.MdiParent = Me
-        new_dash_frm.Show()
-    End Sub
-
-    ' from MainFormOLD.5.vb: Supmas
-    Private Sub SupplierMasterToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SupplierMasterToolStripMenuItem.Click
-        Dim new_sup_mas_frm As New Supmas()
-        new_sup_mas_frm.MdiParent = Me
-        new_sup_mas_frm.Show()
-    End Sub
-
-    ' from MainFormOLD.5.vb: Cusmas
-    Private Sub CustomerMasterToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CustomerMasterToolStripMenuItem.Click
-        Dim new_cus_mas_frm As New Cusmas()
-        new_cus_mas_frm.MdiParent = Me
-        new_cus_mas_frm.Show()
-    End Sub
-
-    ' from MainFormOLD.5.vb: Passbook
-    ''' <summary>
-    ''' The Passbook field and the Passbook form share a name. The field is the menu item that
-    ''' raises this event, and the instance built inside is a separate window.
-    ''' </summary>
-    Private Sub Passbook_Click(sender As Object, e As EventArgs) Handles Passbook.Click
-        Dim n As New Passbook()
-        n.MdiParent = Me
-        n.Show()
-    End Sub
-
-    ' from MainFormOLD.5.vb: DashBoardFrm
-    ''' <summary>
-    ''' This opens DashBoardFrm, the same form DashBoardToolStripMenuItem_Click builds. The two
-    ''' differ only in which menu item triggers them.
-    ''' </summary>
-    Private Sub IncomeExpenditureProfitToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles IncomeExpenditureProfitToolStripMenuItem.Click
-        Dim n As New DashBoardFrm()
-        n.MdiParent = Me
-        n.Show()
-    End Sub
-
     ' from MainFormOLD.5.vb: BranchwiseStock
     ''' <summary>
     ''' Branch-wise stock and the stock ledger open independently. No data is passed from the menu,
@@ -662,13 +578,6 @@ Partial Public Class MainFormOLD
         n.Show()
     End Sub
 
-    ' from MainFormOLD.5.vb: Combolist
-    Private Sub ComboList_Click(sender As Object, e As EventArgs) Handles ComboList.Click
-        Dim n As New Combolist()
-        n.MdiParent = Me
-        n.Show()
-    End Sub
-
     ' from MainFormOLD.5.vb: ComboLedger
     Private Sub Comboledger_Click(sender As Object, e As EventArgs) Handles Comboledger.Click
         Dim n As New ComboLedger()
@@ -679,13 +588,6 @@ Partial Public Class MainFormOLD
     ' from MainFormOLD.5.vb: QuoteStatus
     Private Sub QuotStatus_Click(sender As Object, e As EventArgs) Handles QuotStatus.Click
         Dim n As New QuoteStatus()
-        n.MdiParent = Me
-        n.Show()
-    End Sub
-
-    ' from MainFormOLD.5.vb: Sublist
-    Private Sub SubList_Click(sender As Object, e As EventArgs) Handles SubList.Click
-        Dim n As New Sublist()
         n.MdiParent = Me
         n.Show()
     End Sub
@@ -750,22 +652,79 @@ Partial Public Class MainFormOLD
         n.Show()
     End Sub
 
-    ' from MainFormOLD.5.vb: ProductlistNew
-    ''' <summary>
-    ''' This is the handler for Item_List. The Click1 suffix only keeps its name distinct from the
-    ''' Master_List handler above.
-    ''' </summary>
-    Private Sub Item_List_Click1(sender As Object, e As EventArgs) Handles Item_List.Click
-        Dim n As New ProductlistNew()
-        n.MdiParent = Me
-        n.Show()
+    ' from MainFormOLD.4.vb: Pquery
+    Private Sub Product_Info_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Product_Info.Click
+        Dim M As New Pquery
+        M.MdiParent = Me
+        M.Show()
     End Sub
 
-    ' from MainFormOLD.5.vb: ComGrpSgrplist
-    Private Sub Company_List_Click(sender As Object, e As EventArgs) Handles Company_List.Click
-        Dim n As New ComGrpSgrplist()
-        n.MdiParent = Me
-        n.Show()
+    ' from MainFormOLD.4.vb: UnAdjPay
+    Private Sub Un_Adjusted_Payments_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Un_Adjusted_Payments.Click
+        Dim M As New UnAdjPay
+        M.MdiParent = Me
+        M.Show()
+    End Sub
+
+    ' from MainFormOLD.4.vb: OutPayNew
+    Private Sub OutstandingPaymentToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OutstandingPaymentToolStripMenuItem.Click
+        Dim M As New OutPayNew
+        M.MdiParent = Me
+        M.Show()
+    End Sub
+
+    ' from MainFormOLD.4.vb: OutNew
+    Private Sub Outstanding_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Outstanding.Click
+        Dim M As New OutNew
+        M.MdiParent = Me
+        M.Show()
+    End Sub
+
+    ' from MainFormOLD.4.vb: UnAdjRct
+    Private Sub Unadjusted_Receipt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Unadjusted_Receipt.Click
+        Dim M As New UnAdjRct
+        M.MdiParent = Me
+        M.Show()
+    End Sub
+
+    ' from MainFormOLD.4.vb: SupPayNew
+    Private Sub PaymentStatementToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PaymentStatementToolStripMenuItem.Click
+        Dim M As New SupPayNew
+        M.MdiParent = Me
+        M.Show()
+    End Sub
+
+    ' from MainFormOLD.4.vb: Indent
+    Private Sub ReorderingToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReorderingToolStripMenuItem.Click
+        Dim M As New Indent
+        ' DirectCast to the base types means MdiParent and Show bind to Form and Control. Any
+        ' member of the same name that Indent declares with Shadows is bypassed.
+        DirectCast(M, System.Windows.Forms.Form).MdiParent = Me
+        DirectCast(M, System.Windows.Forms.Control).Show()
+    End Sub
+
+    ' from MainFormOLD.4.vb: LPONEW
+    Private Sub LPOToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LPO.Click
+        Dim M As New LPONEW
+        M.MdiParent = Me
+        M.Show()
+    End Sub
+
+    ' from MainFormOLD.5.vb: AgeOutNew
+    Private Sub Agewise_Outstanding_Click(sender As Object, e As EventArgs) Handles Agewise_Outstanding.Click
+        Dim New_Agewise_outstanding As New AgeOutNew()
+        ' MdiParent must be assigned before Show so the form opens inside this window rather than
+        ' as a separate top-level window. Setting it throws ArgumentException unless this form has
+        ' IsMdiContainer set.
+        New_Agewise_outstanding.MdiParent = Me
+        New_Agewise_outstanding.Show()
+    End Sub
+
+    ' from MainFormOLD.5.vb: PDCOutreg
+    Private Sub PDCOutRegisterToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PDC_Out_Register.Click
+        Dim new_pdc_out_reg_frm As New PDCOutreg()
+        new_pdc_out_reg_frm.MdiParent = Me
+        new_pdc_out_reg_frm.Show()
     End Sub
 
 End Class
