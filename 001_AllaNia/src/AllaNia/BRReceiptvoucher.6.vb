@@ -29,7 +29,7 @@ Partial Public Class BRReceiptvoucher
     ''' Checks the cell just edited by its column: 1 account, 3 branch, 5 amount, 9 profit centre.
     ''' Columns 11, 13 and 15 are filled here from the account and branch lookups.
     ''' </summary>
-    Private Sub KtFlex1_KtValidate(sender As Object, e As EventArgs)
+    Private Sub KtFlex1_KtValidate(sender As Object, e As EventArgs) Handles KtFlex1.KtValidate
         Dim dtAcmas As New DataTable
         If KtFlex1.Col = 5 Then
             If m_Sysc.Boutstanding Then
@@ -153,7 +153,7 @@ Partial Public Class BRReceiptvoucher
         End If
 
     End Sub
-    Private Sub KtFlex1_RowColChange(sender As Object, e As EventArgs)
+    Private Sub KtFlex1_RowColChange(sender As Object, e As EventArgs) Handles KtFlex1.RowColChange
         ' The account is checked first, so a row missing both codes is sent back to column 1. No
         ' cell past column 3 can be reached until a branch code is entered.
         If KtFlex1.Col >= 1 And Len(Trim(RnullS(KtFlex1.TextMatrix(KtFlex1.Row, 1)))) = 0 Then

@@ -6,7 +6,7 @@ Namespace allaNia
 Partial Public Class PDCOUT
     Inherits System.Windows.Forms.Form
 
-    Private Sub KtFlex1_KtValidate(sender As Object, e As EventArgs)
+    Private Sub KtFlex1_KtValidate(sender As Object, e As EventArgs) Handles KtFlex1.KtValidate
         Dim dtCommon As New DataTable
         Dim Dbal As Double
         Dbal = 0.0
@@ -100,7 +100,7 @@ Partial Public Class PDCOUT
         End If
     End Sub
 
-    Private Sub KtFlex1_RowColChange(sender As Object, e As EventArgs)
+    Private Sub KtFlex1_RowColChange(sender As Object, e As EventArgs) Handles KtFlex1.RowColChange
         ' Any move stays in column 1 until the row has an account code.
         If KtFlex1.Col >= 1 And Len(Trim(RnullS(KtFlex1.TextMatrix(KtFlex1.Row, 1)))) = 0 Then KtFlex1.Col = 1
     End Sub
