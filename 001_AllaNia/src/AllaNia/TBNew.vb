@@ -84,7 +84,7 @@ Public Class TBNew
         Tdt.Columns.Add(New DataColumn("CL-Debit", GetType(Double)))
         Tdt.Columns.Add(New DataColumn("CL-Credit", GetType(Double)))
         Tdt.Columns.Add(New DataColumn("s_flg", GetType(String)))
-        ds = DbService1.fvGetTb(m_Constring, IIf(ChkCum.Checked, 1, 0), Format(m_Sysc.AcEntryStartDate, "yyyy-MM-dd"), Format(MskDtf.Value, "yyyy-MM-dd"), Format(MskDtt.Value, "yyyy-MM-dd"), txtBc.Text, "")
+        ds = DbService1.fvGetTb(m_Constring, IIf(ChkCum.Checked, 1, 0), Format(m_Sysc.AcStartDate, "yyyy-MM-dd"), Format(MskDtf.Value, "yyyy-MM-dd"), Format(MskDtt.Value, "yyyy-MM-dd"), txtBc.Text, "")
         Dim i As DataRow
         For Each i In ds.Tables(0).Rows
             If Math.Abs(Rnull(i("opb"))) < 0.001 And Math.Abs(Rnull(i("debit"))) < 0.001 And Math.Abs(Rnull(i("credit"))) < 0.001 Then
