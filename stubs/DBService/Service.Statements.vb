@@ -1,6 +1,7 @@
 ' Stand-in for the DBService web service: the web methods of the financial statements and the
 ' management reports (schedules, trial balance, profit and loss, balance sheet, their multi-unit,
-' consolidated and month-wise forms, the profit-centre report), which read the ledger table of
+' consolidated and month-wise forms, the profit-centre report, cash flow, fund flow and the income,
+' expenditure and profit dash board), which read the ledger table of
 ' sql/accounts.vouchers.sql with the accounts (acmas), groups (groupmas), branches (brmas), business
 ' units (bunit) and profit centres (profit) of sql/accounts.sql. A group's gr_typ is the Group
 ' Master's type: 0 asset, 1 liability, 2 income, 3 expenditure; a balance is sum(le_amt * le_trn),
