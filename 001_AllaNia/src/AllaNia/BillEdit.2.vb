@@ -9,9 +9,9 @@ Partial Public Class BillEdit
     ''' Dt is passed to every lookup on this form. Read its rows right after the call that filled
     ''' them.
     ''' </summary>
-    Dim RctDataFn As ClassReordFn
-    Dim ProData As ClassProduct
-    Dim ProDataFn As ClassProductFn
+    Dim RctDataFn As New ClassReordFn
+    Dim ProData As New ClassProduct
+    Dim ProDataFn As New ClassProductFn
     Dim Qty As Double
     Dim Dt As DataTable
     Dim Paydt As DataTable

@@ -11,7 +11,7 @@ Partial Public Class BillEdit
     Private PayTot As Double, Cunm As String
     Dim NoPort As Boolean, NoPoleDisp As Boolean
     Private SpDt As DataTable
-    Private syscFn As ClasssetmasFn
+    Private syscFn As New ClasssetmasFn
 
     Friend WithEvents DtpOrdt As System.Windows.Forms.DateTimePicker
     Friend WithEvents TxtShip1 As System.Windows.Forms.TextBox

@@ -5,17 +5,17 @@ Partial Public Class BillEdit
     Inherits System.Windows.Forms.Form
 
     Private ICardno As String
-    Private BRdata As ClassBrmas
-    Private BRdataFn As ClassBrmasFn
-    Private Billdata As ClassBilling
-    Private BilldataFn As ClassBillingFn
-    Private RepData As ClassSalesMan
-    Private Cusdata As ClassAcmas
-    Private CusdataFn As ClassAcmasFn
-    Private Userdata As ClassUserMas
-    Private Repdatafn As ClassSalesManFn
+    Private BRdata As New ClassBrmas
+    Private BRdataFn As New ClassBrmasFn
+    Private Billdata As New ClassBilling
+    Private BilldataFn As New ClassBillingFn
+    Private RepData As New ClassSalesMan
+    Private Cusdata As New ClassAcmas
+    Private CusdataFn As New ClassAcmasFn
+    Private Userdata As New ClassUserMas
+    Private Repdatafn As New ClassSalesManFn
     Private Stid As Double
-    Private Sysc As Classsetmas
+    Private Sysc As New Classsetmas
 
     Friend WithEvents TxtRc As System.Windows.Forms.TextBox
     Friend WithEvents LblBranch As System.Windows.Forms.TextBox

@@ -103,7 +103,7 @@ Partial Public Class LPONEW
         LblPfrq.Text = ""
         Lblpqty.Text = ""
         LblPbillno.Text = ""
-        DtpBdt.Text = Now
+        DtpBdt.Value = Now
         TxtInto.Text = ""
         txtSupCode.Text = ""
         lblSuplier.Text = ""
