@@ -374,7 +374,7 @@ Partial Class Billing
         Me.Label13.Name = "Label13"
         Me.Label13.Size = New System.Drawing.Size(76, 17)
         Me.Label13.TabIndex = 31
-        Me.Label13.Text = "Request By"
+        Me.Label13.Text = "Salesman"
         '
         'Label9
         '
@@ -451,7 +451,7 @@ Partial Class Billing
         Me.Label2.Name = "Label2"
         Me.Label2.Size = New System.Drawing.Size(83, 17)
         Me.Label2.TabIndex = 181
-        Me.Label2.Text = "Validity Date"
+        Me.Label2.Text = "Order Date"
         '
         'LblBranch
         '

@@ -1909,7 +1909,7 @@ Partial Class DCtoInv
         Me.LblCaption.Name = "LblCaption"
         Me.LblCaption.Size = New System.Drawing.Size(74, 16)
         Me.LblCaption.TabIndex = 29
-        Me.LblCaption.Text = "Sales"
+        Me.LblCaption.Text = "DC To Invoice"
         '
         'DtlPanel
         '
@@ -1992,7 +1992,7 @@ Partial Class DCtoInv
         Me.Label13.Name = "Label13"
         Me.Label13.Size = New System.Drawing.Size(76, 17)
         Me.Label13.TabIndex = 31
-        Me.Label13.Text = "Request By"
+        Me.Label13.Text = "Salesman"
         '
         'Label9
         '
@@ -2068,7 +2068,7 @@ Partial Class DCtoInv
         Me.Label2.Name = "Label2"
         Me.Label2.Size = New System.Drawing.Size(83, 17)
         Me.Label2.TabIndex = 181
-        Me.Label2.Text = "Validity Date"
+        Me.Label2.Text = "Order Date"
         '
         'LblBranch
         '

@@ -1083,7 +1083,7 @@ Partial Class JOBBILL
         Me.LblCaption.Name = "LblCaption"
         Me.LblCaption.Size = New System.Drawing.Size(74, 16)
         Me.LblCaption.TabIndex = 29
-        Me.LblCaption.Text = "Sales"
+        Me.LblCaption.Text = "Job Billing"
         '
         'DtlPanel
         '
@@ -1165,7 +1165,7 @@ Partial Class JOBBILL
         Me.Label13.Name = "Label13"
         Me.Label13.Size = New System.Drawing.Size(76, 17)
         Me.Label13.TabIndex = 31
-        Me.Label13.Text = "Request By"
+        Me.Label13.Text = "Salesman"
         '
         'Label9
         '
@@ -1241,7 +1241,7 @@ Partial Class JOBBILL
         Me.Label2.Name = "Label2"
         Me.Label2.Size = New System.Drawing.Size(83, 17)
         Me.Label2.TabIndex = 181
-        Me.Label2.Text = "Validity Date"
+        Me.Label2.Text = "Order Date"
         '
         'LblBranch
         '

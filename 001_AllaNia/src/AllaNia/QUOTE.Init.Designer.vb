@@ -1085,7 +1085,7 @@ Partial Class QUOTE
         Me.LblQuote.Name = "LblQuote"
         Me.LblQuote.Size = New System.Drawing.Size(163, 16)
         Me.LblQuote.TabIndex = 29
-        Me.LblQuote.Text = "REQUEST FOR PROPOSAL"
+        Me.LblQuote.Text = "QUOTATION"
         '
         'DtlPanel
         '
@@ -1168,7 +1168,7 @@ Partial Class QUOTE
         Me.Label13.Name = "Label13"
         Me.Label13.Size = New System.Drawing.Size(76, 17)
         Me.Label13.TabIndex = 31
-        Me.Label13.Text = "Request By"
+        Me.Label13.Text = "Salesman"
         '
         'Label9
         '

@@ -136,7 +136,7 @@ Partial Class RentIssue
         Me.Label1.Name = "Label1"
         Me.Label1.Size = New System.Drawing.Size(147, 16)
         Me.Label1.TabIndex = 29
-        Me.Label1.Text = "Return From Location"
+        Me.Label1.Text = "Issue To Location"
         '
         'DtlPanel
         '
