@@ -2119,6 +2119,28 @@ Partial Class BillEdit
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
         Me.KeyPreview = True
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Controls.Add(Me.CmbRtyp)
+        Me.Controls.Add(Me.TxtShip1)
+        Me.Controls.Add(Me.TxtShip3)
+        Me.Controls.Add(Me.txtorderno)
+        Me.Controls.Add(Me.PanelMain)
+        Me.Controls.Add(Me.TxtShip2)
+        Me.Controls.Add(Me.TxtDisper)
+        Me.Controls.Add(Me.GrpCancel)
+        Me.Controls.Add(Me.FraStock)
+        Me.Controls.Add(Me.GrpCopy)
+        Me.Controls.Add(Me.FraPending)
+        Me.Controls.Add(Me.LblError)
+        Me.Controls.Add(Me.TxtPc)
+        Me.Controls.Add(Me.AltCash)
+        Me.Controls.Add(Me.ListHold)
+        Me.Controls.Add(Me.PanelAddLess)
+        Me.Controls.Add(Me.GrpCusrate)
+        Me.Controls.Add(Me.Label25)
+        Me.Controls.Add(Me.CmbBtyp)
+        Me.Controls.Add(Me.FraSub)
+        Me.Controls.Add(Me.TxtMob)
+        Me.Controls.Add(Me.TxtIdisamt)
         Me.Name = "BillEdit"
         Me.Text = "BillEdit"
         CType(Me.DgvOffer, System.ComponentModel.ISupportInitialize).EndInit()

@@ -1579,6 +1579,24 @@ Partial Class CreditNote
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
         Me.KeyPreview = True
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Controls.Add(Me.CmbRtyp)
+        Me.Controls.Add(Me.TxtShip1)
+        Me.Controls.Add(Me.Label9)
+        Me.Controls.Add(Me.TxtShip3)
+        Me.Controls.Add(Me.txtorderno)
+        Me.Controls.Add(Me.PanelMain)
+        Me.Controls.Add(Me.PnlHeader)
+        Me.Controls.Add(Me.LblBillno)
+        Me.Controls.Add(Me.TxtShip2)
+        Me.Controls.Add(Me.TxtDisper)
+        Me.Controls.Add(Me.GrpCancel)
+        Me.Controls.Add(Me.FraStock)
+        Me.Controls.Add(Me.GrpCopy)
+        Me.Controls.Add(Me.LblError)
+        Me.Controls.Add(Me.TxtPc)
+        Me.Controls.Add(Me.ListHold)
+        Me.Controls.Add(Me.TxtIdisamt)
+        Me.Controls.Add(Me.TxtMob)
         Me.Name = "CreditNote"
         Me.Text = "CreditNote"
         CType(Me.KtFlex1, System.ComponentModel.ISupportInitialize).EndInit()

@@ -4935,6 +4935,9 @@ Partial Class POSOLD
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
         Me.KeyPreview = True
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Controls.Add(Me.ListHold)
+        Me.Controls.Add(Me.PnlSub)
+        Me.Controls.Add(Me.PnlMain)
         Me.Name = "POSOLD"
         Me.Text = "POSOLD"
         CType(Me.DgvFav, System.ComponentModel.ISupportInitialize).EndInit()

@@ -1188,6 +1188,21 @@ Partial Class RentIssue
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
         Me.KeyPreview = True
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Controls.Add(Me.Label1)
+        Me.Controls.Add(Me.TxtShip1)
+        Me.Controls.Add(Me.Label9)
+        Me.Controls.Add(Me.TxtShip3)
+        Me.Controls.Add(Me.txtorderno)
+        Me.Controls.Add(Me.TxtMob)
+        Me.Controls.Add(Me.PanelMain)
+        Me.Controls.Add(Me.PnlHeader)
+        Me.Controls.Add(Me.TxtShip2)
+        Me.Controls.Add(Me.FraStock)
+        Me.Controls.Add(Me.LblError)
+        Me.Controls.Add(Me.TxtPc)
+        Me.Controls.Add(Me.Label26)
+        Me.Controls.Add(Me.CmbRtyp)
+        Me.Controls.Add(Me.GrpCopy)
         Me.Name = "RentIssue"
         Me.Text = "RentIssue"
         CType(Me.KtFlex1, System.ComponentModel.ISupportInitialize).EndInit()
