@@ -242,7 +242,7 @@ Partial Class CreditNote
         Me.Label13.Name = "Label13"
         Me.Label13.Size = New System.Drawing.Size(76, 17)
         Me.Label13.TabIndex = 31
-        Me.Label13.Text = "Request By"
+        Me.Label13.Text = "Salesman"
         '
         'Label9
         '
@@ -318,7 +318,7 @@ Partial Class CreditNote
         Me.Label2.Name = "Label2"
         Me.Label2.Size = New System.Drawing.Size(83, 17)
         Me.Label2.TabIndex = 181
-        Me.Label2.Text = "Validity Date"
+        Me.Label2.Text = "Order Date"
         '
         'LblBranch
         '
@@ -1579,6 +1579,24 @@ Partial Class CreditNote
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
         Me.KeyPreview = True
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Controls.Add(Me.CmbRtyp)
+        Me.Controls.Add(Me.TxtShip1)
+        Me.Controls.Add(Me.Label9)
+        Me.Controls.Add(Me.TxtShip3)
+        Me.Controls.Add(Me.txtorderno)
+        Me.Controls.Add(Me.PanelMain)
+        Me.Controls.Add(Me.PnlHeader)
+        Me.Controls.Add(Me.LblBillno)
+        Me.Controls.Add(Me.TxtShip2)
+        Me.Controls.Add(Me.TxtDisper)
+        Me.Controls.Add(Me.GrpCancel)
+        Me.Controls.Add(Me.FraStock)
+        Me.Controls.Add(Me.GrpCopy)
+        Me.Controls.Add(Me.LblError)
+        Me.Controls.Add(Me.TxtPc)
+        Me.Controls.Add(Me.ListHold)
+        Me.Controls.Add(Me.TxtIdisamt)
+        Me.Controls.Add(Me.TxtMob)
         Me.Name = "CreditNote"
         Me.Text = "CreditNote"
         CType(Me.KtFlex1, System.ComponentModel.ISupportInitialize).EndInit()

@@ -1083,7 +1083,7 @@ Partial Class JOBBILL
         Me.LblCaption.Name = "LblCaption"
         Me.LblCaption.Size = New System.Drawing.Size(74, 16)
         Me.LblCaption.TabIndex = 29
-        Me.LblCaption.Text = "Sales"
+        Me.LblCaption.Text = "Job Billing"
         '
         'DtlPanel
         '
@@ -1165,7 +1165,7 @@ Partial Class JOBBILL
         Me.Label13.Name = "Label13"
         Me.Label13.Size = New System.Drawing.Size(76, 17)
         Me.Label13.TabIndex = 31
-        Me.Label13.Text = "Request By"
+        Me.Label13.Text = "Salesman"
         '
         'Label9
         '
@@ -1241,7 +1241,7 @@ Partial Class JOBBILL
         Me.Label2.Name = "Label2"
         Me.Label2.Size = New System.Drawing.Size(83, 17)
         Me.Label2.TabIndex = 181
-        Me.Label2.Text = "Validity Date"
+        Me.Label2.Text = "Order Date"
         '
         'LblBranch
         '
@@ -2498,6 +2498,34 @@ Partial Class JOBBILL
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
         Me.KeyPreview = True
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Controls.Add(Me.GrpCopy)
+        Me.Controls.Add(Me.FraPending)
+        Me.Controls.Add(Me.LblError)
+        Me.Controls.Add(Me.TxtPc)
+        Me.Controls.Add(Me.AltCash)
+        Me.Controls.Add(Me.ListHold)
+        Me.Controls.Add(Me.LblCaption)
+        Me.Controls.Add(Me.CmbRtyp)
+        Me.Controls.Add(Me.TxtShip1)
+        Me.Controls.Add(Me.Label9)
+        Me.Controls.Add(Me.TxtShip3)
+        Me.Controls.Add(Me.txtorderno)
+        Me.Controls.Add(Me.PanelMain)
+        Me.Controls.Add(Me.PnlHeader)
+        Me.Controls.Add(Me.LblBillno)
+        Me.Controls.Add(Me.TxtShip2)
+        Me.Controls.Add(Me.TxtDisper)
+        Me.Controls.Add(Me.GrpCancel)
+        Me.Controls.Add(Me.FraStock)
+        Me.Controls.Add(Me.PanelAddLess)
+        Me.Controls.Add(Me.GrpCusrate)
+        Me.Controls.Add(Me.Label25)
+        Me.Controls.Add(Me.Label26)
+        Me.Controls.Add(Me.CmbBtyp)
+        Me.Controls.Add(Me.FraSub)
+        Me.Controls.Add(Me.TxtIdisamt)
+        Me.Controls.Add(Me.TxtMob)
+        Me.Controls.Add(Me.ChkIss)
         Me.Name = "JOBBILL"
         Me.Text = "JOBBILL"
         CType(Me.DgStock, System.ComponentModel.ISupportInitialize).EndInit()

@@ -1085,7 +1085,7 @@ Partial Class QUOTE
         Me.LblQuote.Name = "LblQuote"
         Me.LblQuote.Size = New System.Drawing.Size(163, 16)
         Me.LblQuote.TabIndex = 29
-        Me.LblQuote.Text = "REQUEST FOR PROPOSAL"
+        Me.LblQuote.Text = "QUOTATION"
         '
         'DtlPanel
         '
@@ -1168,7 +1168,7 @@ Partial Class QUOTE
         Me.Label13.Name = "Label13"
         Me.Label13.Size = New System.Drawing.Size(76, 17)
         Me.Label13.TabIndex = 31
-        Me.Label13.Text = "Request By"
+        Me.Label13.Text = "Salesman"
         '
         'Label9
         '
@@ -2132,6 +2132,32 @@ Partial Class QUOTE
         CType(Me.Dgvsub, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
         Me.PerformLayout()
+        Me.Controls.Add(Me.GrpCopy)
+        Me.Controls.Add(Me.LblError)
+        Me.Controls.Add(Me.TxtPc)
+        Me.Controls.Add(Me.ListHold)
+        Me.Controls.Add(Me.PanelAddLess)
+        Me.Controls.Add(Me.GrpCusrate)
+        Me.Controls.Add(Me.FraSub)
+        Me.Controls.Add(Me.LblQuote)
+        Me.Controls.Add(Me.CmbRtyp)
+        Me.Controls.Add(Me.TxtShip1)
+        Me.Controls.Add(Me.Label9)
+        Me.Controls.Add(Me.TxtShip3)
+        Me.Controls.Add(Me.txtorderno)
+        Me.Controls.Add(Me.PanelMain)
+        Me.Controls.Add(Me.PnlHeader)
+        Me.Controls.Add(Me.LblBillno)
+        Me.Controls.Add(Me.TxtShip2)
+        Me.Controls.Add(Me.TxtDisper)
+        Me.Controls.Add(Me.GrpCancel)
+        Me.Controls.Add(Me.FraStock)
+        Me.Controls.Add(Me.TxtIdisamt)
+        Me.Controls.Add(Me.BtnNotes)
+        Me.Controls.Add(Me.PanelNotes)
+        Me.Controls.Add(Me.PnlCurrency)
+        Me.Controls.Add(Me.ChkTax)
+        Me.Controls.Add(Me.ChkExport)
         Me.Name = "QUOTE"
         Me.Text = "QUOTE"
         CType(Me.DgStock, System.ComponentModel.ISupportInitialize).EndInit()
