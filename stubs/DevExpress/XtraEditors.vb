@@ -101,6 +101,14 @@ Namespace DevExpress.XtraEditors
     ''' <summary>A panel (a WinForms Panel) with the editors' border styles.</summary>
     Public Class PanelControl
         Inherits Panel
+        Implements System.ComponentModel.ISupportInitialize
+
+        ''' <summary>The layout code brackets its settings with these; nothing waits on them.</summary>
+        Public Sub BeginInit() Implements System.ComponentModel.ISupportInitialize.BeginInit
+        End Sub
+
+        Public Sub EndInit() Implements System.ComponentModel.ISupportInitialize.EndInit
+        End Sub
 
         Public Shadows Property BorderStyle As DevExpress.XtraEditors.Controls.BorderStyles
             Get

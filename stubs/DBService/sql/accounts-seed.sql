@@ -22,23 +22,24 @@ values (0, 0, 0, 0, 0, 0, 0,
     'CA', '', '', '', '', '', 0, 0, 0, 0,
     0, '/tmp', 'N', 0, '0', '0', '0', 0, '0', '0', '0', '2026-04-01', '2027-03-31',
     '2026-04-01', '2027-03-31', 0, 'N', 'HO', 'N', 'N', 0, 0, 0, 0,
-    0, 0, 'BA', 'CA', 'SC', 'PU', 'SA', 'SD');
+    0, 0, 'BA', 'CASH', 'SC', 'PU', 'SA', 'SD');
 
 insert into bunit (bu_cod, bu_nm) values (1, 'MAIN UNIT');
 
 insert into brmas (br_cod, br_nm, br_ad1, br_ad2, br_pl, br_cashier, br_accod, br_stockcheck, br_gstn, br_skipfields, br_deftyp, br_bunit, br_prefix, br_jobno)
 values ('HO', 'HEAD OFFICE', 'MAIN ROAD', '', 'TOWN', 0, 'CASH', 'N', '', 0, 0, 1, 'H', 0);
 
+-- gr_typ as the Group Master lists it: 0 Asset, 1 Liability, 2 Income, 3 Expenditure.
 insert into groupmas (gr_cod, gr_nm, gr_sn, gr_sf, gr_und, gr_typ) values
-    ('CAP', 'CAPITAL', 1, 'CAPITAL', '', 0),
+    ('CAP', 'CAPITAL', 1, 'CAPITAL', '', 1),
     ('CUA', 'CURRENT ASSETS', 2, 'CUR ASSETS', '', 0),
-    ('CUL', 'CURRENT LIABILITIES', 3, 'CUR LIAB', '', 0),
+    ('CUL', 'CURRENT LIABILITIES', 3, 'CUR LIAB', '', 1),
     ('CA', 'CASH IN HAND', 4, 'CASH', 'CUA', 0),
     ('BA', 'BANK ACCOUNTS', 5, 'BANK', 'CUA', 0),
     ('SD', 'SUNDRY DEBTORS', 6, 'DEBTORS', 'CUA', 0),
-    ('SC', 'SUNDRY CREDITORS', 7, 'CREDITORS', 'CUL', 0),
-    ('SA', 'SALES ACCOUNTS', 8, 'SALES', '', 1),
-    ('PU', 'PURCHASE ACCOUNTS', 9, 'PURCHASE', '', 1);
+    ('SC', 'SUNDRY CREDITORS', 7, 'CREDITORS', 'CUL', 1),
+    ('SA', 'SALES ACCOUNTS', 8, 'SALES', '', 2),
+    ('PU', 'PURCHASE ACCOUNTS', 9, 'PURCHASE', '', 3);
 
 insert into acmas (ac_cod, ac_nm, ac_pl, ac_gc, ac_grid, ac_typ, ac_untyp, ac_maingc, ac_seq, ac_vat, ac_gstper, ac_cgstac, ac_sgstac, ac_igstac) values
     ('CASH', 'CASH ACCOUNT', 'TOWN', 'CA', 4, 1, 'CA', 'CUA', 1, 0, 0, '', '', ''),
