@@ -64,14 +64,14 @@ Public Class ClassPayVouFn
     Public Function GetRPTPayVou(ByVal Vn As Double, ByVal Srv As DBService.DBService) As DataTable
         Dim Dtset As New DataSet
         Srv.Url = m_URL
-        Dtset = Srv.fvGetRPTPayVou(m_Constring, Vn, "02", "SERVICE_USER", "SERVICE_PASSWORD")
+        Dtset = Srv.fvGetRPTPayVou(m_Constring, Vn, "03", "SERVICE_USER", "SERVICE_PASSWORD")
         Return Dtset.Tables(0)
     End Function
 
     Public Function GetRPTPayVouAdj(ByVal Vn As Double, ByVal Srv As DBService.DBService) As DataTable
         Dim Dtset As New DataSet
         Srv.Url = m_URL
-        Dtset = Srv.fvGetRPTPayVouadj(m_Constring, Vn, "02", "2", "SERVICE_USER", "SERVICE_PASSWORD")
+        Dtset = Srv.fvGetRPTPayVouadj(m_Constring, Vn, "03", "2", "SERVICE_USER", "SERVICE_PASSWORD")
         Return Dtset.Tables(0)
     End Function
 
@@ -82,6 +82,23 @@ Public Class ClassPayVouFn
         If blnCheck = False Then
             MessageBox.Show("Not Saved")
         End If
+    End Sub
+
+    Public Sub AddPayVou(ByVal tblDataObj As ClassPayVou, ByVal Det As String, ByVal Srv As DBService.DBService)
+        Try
+            Dim Serializer As New XmlSerializer(GetType(ClassPayVou))
+            Dim stbuilder As New System.IO.StringWriter()
+            Serializer.Serialize(stbuilder, tblDataObj)
+            stbuilder.Close()
+            Dim blnCheck As Boolean
+            Srv.Url = m_URL
+            blnCheck = Srv.fbAddPayVou(stbuilder.ToString, Det, m_Constring, ComputerName)
+            If blnCheck = False Then
+                MessageBox.Show("Not Saved")
+            End If
+        Catch
+            MsgBox(Err.Description)
+        End Try
     End Sub
 
     Public Sub AddMPayVou(ByVal tblDataObj As ClassPayVou, ByVal Det As String, ByVal Srv As DBService.DBService)

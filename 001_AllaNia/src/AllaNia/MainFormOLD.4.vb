@@ -215,5 +215,43 @@ Partial Public Class MainFormOLD
     End Sub
 
 
+    ''' <summary>
+    ''' Tool windows also open a fresh instance on every click. Unmatched names fall through to the
+    ''' empty Else.
+    ''' </summary>
+    Private Sub ToolsMenu_DropDownItemClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs) Handles ToolsMenu.DropDownItemClicked
+        If e.ClickedItem.Name = "Entry_Period_Settings" Then
+            Dim M As New ENTRYPERIOD
+            M.MdiParent = Me
+            M.Show()
+        ElseIf e.ClickedItem.Name = "Unit_Selection" Then
+            Dim M As New UnitSel
+            M.MdiParent = Me
+            M.Show()
+        ElseIf e.ClickedItem.Name = "Balance_Transfer" Then
+            Dim M As New BalanceTransfer
+            M.MdiParent = Me
+            M.Show()
+        ElseIf e.ClickedItem.Name = "Change_Password" Then
+            Dim M As New ChangePswd
+            M.MdiParent = Me
+            M.Show()
+        Else
+        End If
+    End Sub
+
+    Private Sub Product_Info_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Product_Info.Click
+        Dim M As New Pquery
+        M.MdiParent = Me
+        M.Show()
+    End Sub
+
+
+
+
+
+
+
+
 End Class
 End Namespace

@@ -298,5 +298,39 @@ Partial Public Class MainFormOLD
         n.Show()
     End Sub
 
+    Private Sub PDC_Setting_Click(sender As Object, e As EventArgs) Handles PDC_Setting.Click
+        Dim new_pdc_sett As New PDCSetting()
+        new_pdc_sett.MdiParent = Me
+        new_pdc_sett.Show()
+    End Sub
+
+    Private Sub PDC_In_Click(sender As Object, e As EventArgs) Handles PDC_In.Click
+        Dim new_pdc_in_frm As New PDCIn()
+        new_pdc_in_frm.MdiParent = Me
+        new_pdc_in_frm.Show()
+    End Sub
+
+    Private Sub PDC_IN_Register_Click(sender As Object, e As EventArgs) Handles PDC_IN_Register.Click
+        Dim new_pdc_in_reg_frm As New PDCInreg()
+        new_pdc_in_reg_frm.MdiParent = Me
+        new_pdc_in_reg_frm.Show()
+    End Sub
+
+    ''' <summary>
+    ''' This method is wired to PDC_Realisation even though its name suggests a different menu item.
+    ''' </summary>
+    Private Sub PDCRealisationToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PDC_Realisation.Click
+        Dim new_pdc_real_frm As New PDCReal()
+        new_pdc_real_frm.MdiParent = Me
+        new_pdc_real_frm.Show()
+    End Sub
+
+
+    Private Sub PDCOutRegisterToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PDC_Out_Register.Click
+        Dim new_pdc_out_reg_frm As New PDCOutreg()
+        new_pdc_out_reg_frm.MdiParent = Me
+        new_pdc_out_reg_frm.Show()
+    End Sub
+
 End Class
 End Namespace

@@ -269,32 +269,6 @@ Partial Public Class MainFormOLD
         End If
     End Sub
 
-    ' from MainFormOLD.4.vb: ChangePswd
-    ''' <summary>
-    ''' Tool windows also open a fresh instance on every click. Unmatched names fall through to the
-    ''' empty Else.
-    ''' </summary>
-    Private Sub ToolsMenu_DropDownItemClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs) Handles ToolsMenu.DropDownItemClicked
-        If e.ClickedItem.Name = "Entry_Period_Settings" Then
-            Dim M As New ENTRYPERIOD
-            M.MdiParent = Me
-            M.Show()
-        ElseIf e.ClickedItem.Name = "Unit_Selection" Then
-            Dim M As New UnitSel
-            M.MdiParent = Me
-            M.Show()
-        ElseIf e.ClickedItem.Name = "Balance_Transfer" Then
-            Dim M As New BalanceTransfer
-            M.MdiParent = Me
-            M.Show()
-        ElseIf e.ClickedItem.Name = "Change_Password" Then
-            Dim M As New ChangePswd
-            M.MdiParent = Me
-            M.Show()
-        Else
-        End If
-    End Sub
-
     ' from MainFormOLD.4.vb: CompanyMaster, ProductGroupMaster, ProductGroupSubMaster, SalesManMaster, Tfrcancel, Tfrcopy
     ''' <summary>
     ''' Billing, Branch_Transfer and DC all open the same Billing form and differ only in CmbBtyp
@@ -522,37 +496,6 @@ Partial Public Class MainFormOLD
         job.Show()
     End Sub
 
-    ' from MainFormOLD.5.vb: PDCSetting
-    Private Sub PDC_Setting_Click(sender As Object, e As EventArgs) Handles PDC_Setting.Click
-        Dim new_pdc_sett As New PDCSetting()
-        new_pdc_sett.MdiParent = Me
-        new_pdc_sett.Show()
-    End Sub
-
-    ' from MainFormOLD.5.vb: PDCIn
-    Private Sub PDC_In_Click(sender As Object, e As EventArgs) Handles PDC_In.Click
-        Dim new_pdc_in_frm As New PDCIn()
-        new_pdc_in_frm.MdiParent = Me
-        new_pdc_in_frm.Show()
-    End Sub
-
-    ' from MainFormOLD.5.vb: PDCInreg
-    Private Sub PDC_IN_Register_Click(sender As Object, e As EventArgs) Handles PDC_IN_Register.Click
-        Dim new_pdc_in_reg_frm As New PDCInreg()
-        new_pdc_in_reg_frm.MdiParent = Me
-        new_pdc_in_reg_frm.Show()
-    End Sub
-
-    ' from MainFormOLD.5.vb: PDCReal
-    ''' <summary>
-    ''' This method is wired to PDC_Realisation even though its name suggests a different menu item.
-    ''' </summary>
-    Private Sub PDCRealisationToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PDC_Realisation.Click
-        Dim new_pdc_real_frm As New PDCReal()
-        new_pdc_real_frm.MdiParent = Me
-        new_pdc_real_frm.Show()
-    End Sub
-
     ' from MainFormOLD.5.vb: GPCUS
     Private Sub Customer_Wise_GP_Click(sender As Object, e As EventArgs) Handles Customer_Wise_GP.Click
         Dim new_gp_cus_frm As New GPCUS()
@@ -652,13 +595,6 @@ Partial Public Class MainFormOLD
         n.Show()
     End Sub
 
-    ' from MainFormOLD.4.vb: Pquery
-    Private Sub Product_Info_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Product_Info.Click
-        Dim M As New Pquery
-        M.MdiParent = Me
-        M.Show()
-    End Sub
-
     ' from MainFormOLD.4.vb: UnAdjPay
     Private Sub Un_Adjusted_Payments_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Un_Adjusted_Payments.Click
         Dim M As New UnAdjPay
@@ -718,13 +654,6 @@ Partial Public Class MainFormOLD
         ' IsMdiContainer set.
         New_Agewise_outstanding.MdiParent = Me
         New_Agewise_outstanding.Show()
-    End Sub
-
-    ' from MainFormOLD.5.vb: PDCOutreg
-    Private Sub PDCOutRegisterToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PDC_Out_Register.Click
-        Dim new_pdc_out_reg_frm As New PDCOutreg()
-        new_pdc_out_reg_frm.MdiParent = Me
-        new_pdc_out_reg_frm.Show()
     End Sub
 
 End Class

@@ -326,6 +326,7 @@ Partial Public Class Mainform
     End Sub
 
 
+
 End Class
 
 End Namespace

@@ -623,5 +623,93 @@ Partial Public Class Mainform
         form.Show()
     End Sub
 
+    Private Sub ChangePasswordToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChangePasswordToolStripMenuItem.Click
+        ' The local variable shares the form's type name and refers to the new instance only
+        ' within this method.
+        Dim ChangePswd As New ChangePswd
+        ChangePswd.MdiParent = Me
+        ChangePswd.Show()
+    End Sub
+
+    Private Sub PurchaseDownload_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Pdcset.Click
+        ' Runs for Pdcset clicks and opens the PDC settings window.
+        Dim PDCSetting As New PDCSetting
+        PDCSetting.MdiParent = Me
+        PDCSetting.Show()
+    End Sub
+
+    Private Sub UpdateMaster_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PDCIN.Click
+        ' Runs for PDCIN clicks. A new PDCIn window opens on every click.
+        Dim save As New PDCIn
+        save.MdiParent = Me
+        save.Show()
+    End Sub
+
+    Private Sub TransactionListToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TransactionListToolStripMenuItem.Click
+        Dim form As New TrnListNew
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    Private Sub InterestCalculationToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InterestCalculationToolStripMenuItem.Click
+        Dim form As New IntcalNew
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    Private Sub accextract_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles accextract.Click
+        Dim form As New Extract
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    Private Sub PDCINRegisterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PDCINRegisterToolStripMenuItem.Click
+        Dim form As New PDCInreg
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    Private Sub PDCRealisationToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PDCRealisationToolStripMenuItem.Click
+        Dim form As New PDCReal
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    Private Sub ProductInfoToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProductInfoToolStripMenuItem.Click
+        ' The product info menu opens Pquery.
+        Dim form As New Pquery
+        form.MdiParent = Me
+        form.Show()
+
+
+    End Sub
+
+
+
+
+
+
+
+
+
+
+
+
+
+
+
+
+    Private Sub PDCOutRegisterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PDCOutRegisterToolStripMenuItem.Click
+        Dim form As New PDCOutreg
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+
+
+
+
+
+
 End Class
 End Namespace

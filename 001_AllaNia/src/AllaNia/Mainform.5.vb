@@ -481,5 +481,58 @@ Partial Public Class Mainform
         frm1.Show()
     End Sub
 
+    Private Sub CollectionStatementToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CollectionStatementToolStripMenuItem.Click
+        Dim Ad As New ColSta
+        Ad.MdiParent = Me
+        Ad.Show()
+    End Sub
+
+    Private Sub BrwiseLedBal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BrwiseLedBal.Click
+        Dim F As New BrLedBalance
+        F.MdiParent = Me
+        F.Show()
+    End Sub
+
+    Private Sub MacidSettingToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MacidSettingToolStripMenuItem.Click
+        Dim frm1 As New Macid
+        frm1.MdiParent = Me
+        frm1.Show()
+    End Sub
+
+    Private Sub LoyaltyTypesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LoyaltyTypesToolStripMenuItem.Click
+        Dim C As New LoyaltyType
+        C.MdiParent = Me
+        C.Show()
+    End Sub
+
+    Private Sub LoyaltyMasterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LoyaltyMasterToolStripMenuItem.Click
+        Dim C As New LoyaltyMas
+        C.MdiParent = Me
+        C.Show()
+    End Sub
+
+    Private Sub LoyaltyReportToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LoyaltyReportToolStripMenuItem.Click
+        Dim C As New LoyaltyReport
+        C.MdiParent = Me
+        C.Show()
+    End Sub
+
+    Private Sub LoyaltySumaryToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LoyaltySumaryToolStripMenuItem.Click
+        Dim C As New LoyaltySummary
+        C.MdiParent = Me
+        C.Show()
+    End Sub
+
+    Private Sub LoyaltyMasterListToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LoyaltyMasterListToolStripMenuItem.Click
+        Dim C As New Loyaltylist
+        C.MdiParent = Me
+        C.Show()
+    End Sub
+
+
+
+
+
+
 End Class
 End Namespace

@@ -40,23 +40,6 @@ Partial Public Class Mainform
         form.Show()
     End Sub
 
-    ' from Mainform.4.vb: ChangePswd
-    Private Sub ChangePasswordToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChangePasswordToolStripMenuItem.Click
-        ' The local variable shares the form's type name and refers to the new instance only
-        ' within this method.
-        Dim ChangePswd As New ChangePswd
-        ChangePswd.MdiParent = Me
-        ChangePswd.Show()
-    End Sub
-
-    ' from Mainform.4.vb: PDCSetting
-    Private Sub PurchaseDownload_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Pdcset.Click
-        ' Runs for Pdcset clicks and opens the PDC settings window.
-        Dim PDCSetting As New PDCSetting
-        PDCSetting.MdiParent = Me
-        PDCSetting.Show()
-    End Sub
-
     ' from Mainform.4.vb: Billsale
     Private Sub BillwiseSales_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         ' Opens Billsale, a different type from SalRegDet, which the bill-wise sales menu item
@@ -64,14 +47,6 @@ Partial Public Class Mainform
         Dim billsale As New Billsale
         billsale.MdiParent = Me
         billsale.Show()
-    End Sub
-
-    ' from Mainform.4.vb: PDCIn
-    Private Sub UpdateMaster_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PDCIN.Click
-        ' Runs for PDCIN clicks. A new PDCIn window opens on every click.
-        Dim save As New PDCIn
-        save.MdiParent = Me
-        save.Show()
     End Sub
 
     ' from Mainform.4.vb: AdhocRegNew
@@ -99,41 +74,6 @@ Partial Public Class Mainform
         form.MdiParent = Me
         form.Show()
 
-    End Sub
-
-    ' from Mainform.4.vb: TrnListNew
-    Private Sub TransactionListToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TransactionListToolStripMenuItem.Click
-        Dim form As New TrnListNew
-        form.MdiParent = Me
-        form.Show()
-    End Sub
-
-    ' from Mainform.4.vb: IntcalNew
-    Private Sub InterestCalculationToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InterestCalculationToolStripMenuItem.Click
-        Dim form As New IntcalNew
-        form.MdiParent = Me
-        form.Show()
-    End Sub
-
-    ' from Mainform.4.vb: Extract
-    Private Sub accextract_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles accextract.Click
-        Dim form As New Extract
-        form.MdiParent = Me
-        form.Show()
-    End Sub
-
-    ' from Mainform.4.vb: PDCInreg
-    Private Sub PDCINRegisterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PDCINRegisterToolStripMenuItem.Click
-        Dim form As New PDCInreg
-        form.MdiParent = Me
-        form.Show()
-    End Sub
-
-    ' from Mainform.4.vb: PDCReal
-    Private Sub PDCRealisationToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PDCRealisationToolStripMenuItem.Click
-        Dim form As New PDCReal
-        form.MdiParent = Me
-        form.Show()
     End Sub
 
     ' from Mainform.4.vb: Billcopy
@@ -468,20 +408,6 @@ Partial Public Class Mainform
         ds.Show()
     End Sub
 
-    ' from Mainform.5.vb: ColSta
-    Private Sub CollectionStatementToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CollectionStatementToolStripMenuItem.Click
-        Dim Ad As New ColSta
-        Ad.MdiParent = Me
-        Ad.Show()
-    End Sub
-
-    ' from Mainform.5.vb: BrLedBalance
-    Private Sub BrwiseLedBal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BrwiseLedBal.Click
-        Dim F As New BrLedBalance
-        F.MdiParent = Me
-        F.Show()
-    End Sub
-
     ' from Mainform.5.vb: PendPuOrd
     Private Sub PendingPurchaseOrderToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PendingPurchaseOrderToolStripMenuItem.Click
         Dim p As New PendPuOrd
@@ -552,13 +478,6 @@ Partial Public Class Mainform
         frm1.Show()
     End Sub
 
-    ' from Mainform.5.vb: Macid
-    Private Sub MacidSettingToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MacidSettingToolStripMenuItem.Click
-        Dim frm1 As New Macid
-        frm1.MdiParent = Me
-        frm1.Show()
-    End Sub
-
     ' from Mainform.5.vb: GSTR1HSNNEW
     Private Sub GSTR1HSNToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GSTR1HSNToolStripMenuItem.Click
         Dim ds As New GSTR1HSNNEW
@@ -594,44 +513,9 @@ Partial Public Class Mainform
         frm1.Show()
     End Sub
 
-    ' from Mainform.5.vb: LoyaltyType
-    Private Sub LoyaltyTypesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LoyaltyTypesToolStripMenuItem.Click
-        Dim C As New LoyaltyType
-        C.MdiParent = Me
-        C.Show()
-    End Sub
-
-    ' from Mainform.5.vb: LoyaltyMas
-    Private Sub LoyaltyMasterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LoyaltyMasterToolStripMenuItem.Click
-        Dim C As New LoyaltyMas
-        C.MdiParent = Me
-        C.Show()
-    End Sub
-
-    ' from Mainform.5.vb: LoyaltyReport
-    Private Sub LoyaltyReportToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LoyaltyReportToolStripMenuItem.Click
-        Dim C As New LoyaltyReport
-        C.MdiParent = Me
-        C.Show()
-    End Sub
-
     ' from Mainform.5.vb: Redeem
     Private Sub RedeemPointToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RedeemPointToolStripMenuItem.Click
         Dim C As New Redeem
-        C.MdiParent = Me
-        C.Show()
-    End Sub
-
-    ' from Mainform.5.vb: LoyaltySummary
-    Private Sub LoyaltySumaryToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LoyaltySumaryToolStripMenuItem.Click
-        Dim C As New LoyaltySummary
-        C.MdiParent = Me
-        C.Show()
-    End Sub
-
-    ' from Mainform.5.vb: Loyaltylist
-    Private Sub LoyaltyMasterListToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LoyaltyMasterListToolStripMenuItem.Click
-        Dim C As New Loyaltylist
         C.MdiParent = Me
         C.Show()
     End Sub
@@ -649,16 +533,6 @@ Partial Public Class Mainform
             Lobj.Show()
 
         End If
-
-    End Sub
-
-    ' from Mainform.4.vb: Pquery
-    Private Sub ProductInfoToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProductInfoToolStripMenuItem.Click
-        ' The product info menu opens Pquery.
-        Dim form As New Pquery
-        form.MdiParent = Me
-        form.Show()
-
 
     End Sub
 
@@ -773,13 +647,6 @@ Partial Public Class Mainform
     ' from Mainform.4.vb: IntSta
     Private Sub Intsta_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Intsta.Click
         Dim form As New IntSta
-        form.MdiParent = Me
-        form.Show()
-    End Sub
-
-    ' from Mainform.4.vb: PDCOutreg
-    Private Sub PDCOutRegisterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PDCOutRegisterToolStripMenuItem.Click
-        Dim form As New PDCOutreg
         form.MdiParent = Me
         form.Show()
     End Sub
