@@ -253,5 +253,37 @@ Partial Public Class MainFormOLD
 
 
 
+    Private Sub Un_Adjusted_Payments_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Un_Adjusted_Payments.Click
+        Dim M As New UnAdjPay
+        M.MdiParent = Me
+        M.Show()
+    End Sub
+
+    Private Sub OutstandingPaymentToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OutstandingPaymentToolStripMenuItem.Click
+        Dim M As New OutPayNew
+        M.MdiParent = Me
+        M.Show()
+    End Sub
+
+    Private Sub Outstanding_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Outstanding.Click
+        Dim M As New OutNew
+        M.MdiParent = Me
+        M.Show()
+    End Sub
+
+    Private Sub Unadjusted_Receipt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Unadjusted_Receipt.Click
+        Dim M As New UnAdjRct
+        M.MdiParent = Me
+        M.Show()
+    End Sub
+
+    Private Sub PaymentStatementToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PaymentStatementToolStripMenuItem.Click
+        Dim M As New SupPayNew
+        M.MdiParent = Me
+        M.Show()
+    End Sub
+
+
+
 End Class
 End Namespace

@@ -332,5 +332,14 @@ Partial Public Class MainFormOLD
         new_pdc_out_reg_frm.Show()
     End Sub
 
+    Private Sub Agewise_Outstanding_Click(sender As Object, e As EventArgs) Handles Agewise_Outstanding.Click
+        Dim New_Agewise_outstanding As New AgeOutNew()
+        ' MdiParent must be assigned before Show so the form opens inside this window rather than
+        ' as a separate top-level window. Setting it throws ArgumentException unless this form has
+        ' IsMdiContainer set.
+        New_Agewise_outstanding.MdiParent = Me
+        New_Agewise_outstanding.Show()
+    End Sub
+
 End Class
 End Namespace

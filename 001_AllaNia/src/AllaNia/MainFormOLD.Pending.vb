@@ -595,41 +595,6 @@ Partial Public Class MainFormOLD
         n.Show()
     End Sub
 
-    ' from MainFormOLD.4.vb: UnAdjPay
-    Private Sub Un_Adjusted_Payments_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Un_Adjusted_Payments.Click
-        Dim M As New UnAdjPay
-        M.MdiParent = Me
-        M.Show()
-    End Sub
-
-    ' from MainFormOLD.4.vb: OutPayNew
-    Private Sub OutstandingPaymentToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OutstandingPaymentToolStripMenuItem.Click
-        Dim M As New OutPayNew
-        M.MdiParent = Me
-        M.Show()
-    End Sub
-
-    ' from MainFormOLD.4.vb: OutNew
-    Private Sub Outstanding_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Outstanding.Click
-        Dim M As New OutNew
-        M.MdiParent = Me
-        M.Show()
-    End Sub
-
-    ' from MainFormOLD.4.vb: UnAdjRct
-    Private Sub Unadjusted_Receipt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Unadjusted_Receipt.Click
-        Dim M As New UnAdjRct
-        M.MdiParent = Me
-        M.Show()
-    End Sub
-
-    ' from MainFormOLD.4.vb: SupPayNew
-    Private Sub PaymentStatementToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PaymentStatementToolStripMenuItem.Click
-        Dim M As New SupPayNew
-        M.MdiParent = Me
-        M.Show()
-    End Sub
-
     ' from MainFormOLD.4.vb: Indent
     Private Sub ReorderingToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReorderingToolStripMenuItem.Click
         Dim M As New Indent
@@ -644,16 +609,6 @@ Partial Public Class MainFormOLD
         Dim M As New LPONEW
         M.MdiParent = Me
         M.Show()
-    End Sub
-
-    ' from MainFormOLD.5.vb: AgeOutNew
-    Private Sub Agewise_Outstanding_Click(sender As Object, e As EventArgs) Handles Agewise_Outstanding.Click
-        Dim New_Agewise_outstanding As New AgeOutNew()
-        ' MdiParent must be assigned before Show so the form opens inside this window rather than
-        ' as a separate top-level window. Setting it throws ArgumentException unless this form has
-        ' IsMdiContainer set.
-        New_Agewise_outstanding.MdiParent = Me
-        New_Agewise_outstanding.Show()
     End Sub
 
 End Class

@@ -327,6 +327,21 @@ Partial Public Class Mainform
 
 
 
+    Private Sub RedoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Payment_Voucher.Click
+        If isOpened(Paymentvoucher) Then
+
+        Else
+            ' The status text is set only when a new payment voucher opens. Nothing in this form
+            ' clears it afterwards except Load.
+            ToolStripStatusLabel1.Text = "                           F5-Cash Draw Open   "
+            Dim Lobj As New Paymentvoucher
+            Lobj.MdiParent = Me
+            Lobj.Show()
+
+        End If
+
+    End Sub
+
 End Class
 
 End Namespace

@@ -711,5 +711,111 @@ Partial Public Class Mainform
 
 
 
+    Private Sub daybook_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles daybook.Click
+        Dim form As New DaybookNew
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    Private Sub Ledger_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Ledger.Click
+        Dim form As New LedgerNew
+        form.MdiParent = Me
+        form.Show()
+
+    End Sub
+
+    Private Sub OutstandingPaymentToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OutstandingPaymentToolStripMenuItem.Click
+        Dim form As New OutPayNew
+
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    Private Sub PaymentStatementToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PaymentStatementToolStripMenuItem.Click
+        Dim form As New SupPayNew
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    Private Sub UnadjustedPaymentToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UnadjustedPaymentToolStripMenuItem.Click
+        Dim FORM As New UnAdjPay
+        FORM.MdiParent = Me
+        FORM.Show()
+    End Sub
+
+    Private Sub OutstandingToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OutstandingToolStripMenuItem.Click
+        Dim form As New OutNew
+
+
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    Private Sub AgewiseOutstandingToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AgewiseOutstandingToolStripMenuItem.Click
+        Dim form As New AgeOutNew
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    Private Sub UnadjustedReceiptToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UnadjustedReceiptToolStripMenuItem.Click
+        Dim form As New UnAdjRct
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    Private Sub SchedulesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SchedulesToolStripMenuItem.Click
+        Dim form As New SCHNew
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    Private Sub SalesRegisterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalesRegisterToolStripMenuItem.Click
+        ' This is the accounts sales register. SalesRegisterToolStripMenuItem1 is a separate item
+        ' that opens SalesRegisterNew.
+        Dim form As New AcSalesRegNew
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    Private Sub SalesreturnREgister_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalesreturnREgister.Click
+        ' Accounts sales return register, separate from SalesRetRegisterNew.
+        Dim form As New AcSalesRetRegNew
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    Private Sub Purchaseregsiter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Purchaseregsiter.Click
+        ' Accounts purchase register, separate from PurchaseRegNew in the purchase reports.
+        Dim form As New AcPurRegNew
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    Private Sub PurchaseRegturnREg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PurchaseRegturnREg.Click
+        ' Accounts purchase return register, separate from PurchaseRetReg.
+        Dim form As New AcPretRegNew
+
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    Private Sub Narled_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Narled.Click
+        Dim form As New NarLedNew
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    Private Sub Intsta_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Intsta.Click
+        Dim form As New IntSta
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+
+
+
+
+
+
 End Class
 End Namespace

@@ -534,5 +534,10 @@ Partial Public Class Mainform
 
 
 
+
+
+
+
+
 End Class
 End Namespace
