@@ -55,6 +55,30 @@ Partial Public Class BRJVMCRXgrid
 
     End Sub
 
+    Private Sub AccMas_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Try
+            FraCol.BringToFront()
+            FraOut.BringToFront()
+            CmdSave.Enabled = m_MJvCrRight
+            DbService1.Url = m_URL
+            TxtBc.Text = m_DefaultBranch
+            LblBc.Text = "" : TxtCode.Text = "" : LblCabank.Text = ""
+            If m_Sysc.BranchAccounting Then
+                LblBc.Visible = True : TxtBc.Visible = True : LblBr.Visible = True
+                If Len(Trim(m_BranchCode)) Then
+                    TxtBc.ReadOnly = True : TxtBc.Text = m_BranchCode
+                    BrdataFn.GetBrmas(TxtBc.Text, Brdata, DbService1) : LblBc.Text = Brdata.Brnm
+                    TxtBc.TabStop = False
+                End If
+                If Len(Trim(m_UserBranch)) Then TxtBc.Enabled = False
+            Else
+                TxtBc.Text = m_DefaultBranch
+            End If
+            TxtBc_Validating(Me, Nothing)
+            ClearColgrid() : ClearFlex()
+        Catch : End Try
+    End Sub
+
     Private Sub CmdSave_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CmdSave.Click
         Try
             Call Calc_Total()

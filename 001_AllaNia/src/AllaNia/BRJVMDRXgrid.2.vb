@@ -4,11 +4,11 @@ Namespace allaNia
 Partial Public Class BRJVMDRXgrid
     Inherits System.Windows.Forms.Form
 
-    Private Sub BRReceiptvoucher_Activated(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub BRReceiptvoucher_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         Me.WindowState = FormWindowState.Normal
     End Sub
 
-    Private Sub ReceiptVoucher_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub ReceiptVoucher_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Try
             ' Validation is switched off first, so the Validating handlers that cancel on a blank
             ' code or branch cannot hold the form open while it closes.
@@ -20,7 +20,7 @@ Partial Public Class BRJVMDRXgrid
 
     End Sub
 
-    Private Sub ReceiptVoucher_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub ReceiptVoucher_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         Try
             If e.KeyCode = Keys.Enter Then
                 ' Enter acts as Tab except on buttons, grids and the DevExpress mask box, where
@@ -36,7 +36,7 @@ Partial Public Class BRJVMDRXgrid
 
     End Sub
 
-    Private Sub ReceiptVoucher_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub ReceiptVoucher_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         If CStr(e.KeyChar) = ";" Then
             e.KeyChar = ""
         End If
@@ -44,7 +44,7 @@ Partial Public Class BRJVMDRXgrid
 
     End Sub
 
-    Private Sub AccMas_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub AccMas_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             FraCol.BringToFront()
             FraOut.BringToFront()
