@@ -5,7 +5,7 @@
 ' Service.Vouchers.vb; the PDC setting is the pdcset table of sql/accounts.pdc.sql.
 '
 ' Voucher types, as the screens name them in their bill panels and prints:
-'   M1 branch receipt, M3 branch payment, 08 branch voucher MCR, 09 branch voucher MDR,
+'   M1 branch receipt, M3 branch payment, MJ branch journal, 08 branch voucher MCR, 09 branch voucher MDR,
 '   JX branch journal MCR, JY branch journal MDR, 50 receipt (advanced), 55 payment (advanced),
 '   PI PDC in, PO PDC out, PX branch PDC in, PZ branch PDC out, 65 PDC in (grid), 70 PDC out
 '   (grid), PR a PDC realisation.
@@ -156,6 +156,22 @@ Partial Public Class DBService
 
     Public Function fvGetBRVOUMDR(ByVal Pwd As String, ByVal DVn As Double, ByRef RsDet As DataSet, ByVal Comp As String) As DataSet
         Return LoadBranchVoucher(Pwd, "09", "M1", DVn, Comp, RsDet)
+    End Function
+
+    ' Branch journal: each line gives its own side, there is no header account.
+    Public Function fvGetLastMJV(ByVal sCons As String, ByVal Wusr As String, ByVal Wpwd As String) As Double
+        Return NextVou(sCons, "MJ")
+    End Function
+
+    Public Function fbAddMJV(ByVal Ts As String, ByVal Det As String, ByVal sCons As String, ByVal Comp As String, ByVal Wusr As String, ByVal Wpwd As String) As Boolean
+        Return SaveBranchVoucher(sCons, "MJ", "MJ", Ts, Det, Comp, "", False)
+    End Function
+
+    ''' <summary>The lines of branch journal DVn, as the result (whose first row gives the header) and in Rs.</summary>
+    Public Function fvGetMJV(ByVal sCons As String, ByVal DVn As Double, ByVal Comp As String, ByRef Rs As DataSet, ByVal Wusr As String, ByVal Wpwd As String) As DataSet
+        Dim Ds As DataSet = LoadVoucher(sCons, "MJ", DVn, Comp, False, Nothing)
+        Rs = Ds.Copy()
+        Return Ds
     End Function
 
     ' Branch journal MCR and MDR

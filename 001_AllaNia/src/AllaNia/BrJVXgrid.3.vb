@@ -14,7 +14,7 @@ Partial Public Class BrJVXgrid
 #Disable Warning IDE1006 ' Naming Styles
 #Enable Warning IDE1006 ' Naming Styles
 
-    Private Sub GridView2_ValidatingEditor(sender As Object, e As DevExpress.XtraEditors.Controls.BaseContainerValidateEditorEventArgs)
+    Private Sub GridView2_ValidatingEditor(sender As Object, e As DevExpress.XtraEditors.Controls.BaseContainerValidateEditorEventArgs) Handles GridView2.ValidatingEditor
         Dim Stat As Double = 0
         ' Any error during validation is swallowed, and the edit is then accepted as typed.
         Try
@@ -189,35 +189,35 @@ Partial Public Class BrJVXgrid
         End Try
     End Sub
 
-    Private Sub BtnHeaderMin_Click(sender As Object, e As EventArgs)
+    Private Sub BtnHeaderMin_Click(sender As Object, e As EventArgs) Handles BtnHeaderMin.Click
         Me.WindowState = FormWindowState.Minimized
     End Sub
-    Private Sub BtnHeaderMax_Click(sender As Object, e As EventArgs)
+    Private Sub BtnHeaderMax_Click(sender As Object, e As EventArgs) Handles BtnHeaderMax.Click
         Me.WindowState = FormWindowState.Maximized
     End Sub
-    Private Sub BtnHeaderClose_Click(sender As Object, e As EventArgs)
+    Private Sub BtnHeaderClose_Click(sender As Object, e As EventArgs) Handles BtnHeaderClose.Click
         ' Disposing the form closes it.
         Me.Dispose()
     End Sub
-    Private Sub PnlAcMas_MouseDown(sender As Object, e As MouseEventArgs)
+    Private Sub PnlAcMas_MouseDown(sender As Object, e As MouseEventArgs) Handles PnlHeader.MouseDown
         ' The offset from the form's top-left corner is stored so the form moves with the cursor
         ' without jumping.
         drag = True
         mousex = Windows.Forms.Cursor.Position.X - Me.Left
         mousey = Windows.Forms.Cursor.Position.Y - Me.Top
     End Sub
-    Private Sub PnlAcMas_MouseMove(sender As Object, e As MouseEventArgs)
+    Private Sub PnlAcMas_MouseMove(sender As Object, e As MouseEventArgs) Handles PnlHeader.MouseMove
         If drag = True Then
             Me.Left = Windows.Forms.Cursor.Position.X - mousex
             Me.Top = Windows.Forms.Cursor.Position.Y - mousey
         End If
     End Sub
-    Private Sub PnlAcMas_MouseUp(sender As Object, e As MouseEventArgs)
+    Private Sub PnlAcMas_MouseUp(sender As Object, e As MouseEventArgs) Handles PnlHeader.MouseUp
         drag = False
     End Sub
-    Private Sub Txtvou_TextChanged(sender As Object, e As EventArgs)
+    Private Sub Txtvou_TextChanged(sender As Object, e As EventArgs) Handles Txtvou.TextChanged
     End Sub
-    Private Sub ChkBalanc_CheckedChanged(sender As Object, e As EventArgs)
+    Private Sub ChkBalanc_CheckedChanged(sender As Object, e As EventArgs) Handles ChkBalanc.CheckedChanged
         ' The balance label is visible only while the balance option is ticked.
         If ChkBalanc.Checked = True Then
             Lblgridbal.Visible = True

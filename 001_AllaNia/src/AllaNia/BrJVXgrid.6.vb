@@ -203,10 +203,10 @@ NextBill:
         End Try
 
     End Sub
-    Private Sub ColGrid_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub ColGrid_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles ColGrid.CellEndEdit
         Calc_Coltotal()
     End Sub
-    Private Sub ColGrid_CellValidating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellValidatingEventArgs)
+    Private Sub ColGrid_CellValidating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellValidatingEventArgs) Handles ColGrid.CellValidating
 
         Try
             If ColGrid.Tag = "Y" Then Exit Sub
@@ -234,7 +234,7 @@ NextBill:
             Exit Sub
         End Try
     End Sub
-    Private Sub ColGrid_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub ColGrid_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ColGrid.KeyDown
         Try
             If ColGrid.Tag = "Y" Then Exit Sub
             ' Space toggles a row: a selected row is cleared, and an unselected one takes its full
@@ -297,7 +297,7 @@ NextBill:
         End Try
     End Function
 
-    Private Sub ColGrid_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ColGrid_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles ColGrid.LostFocus
         Try
             If ColGrid.Tag = "Y" Then Exit Sub
             ' Leaving the grid, either by Esc or by focus moving elsewhere, saves the allocations
@@ -317,7 +317,7 @@ NextBill:
         End Try
     End Sub
 
-    Private Sub ColGrid_RowValidating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs)
+    Private Sub ColGrid_RowValidating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs) Handles ColGrid.RowValidating
         If ColGrid.Tag = "Y" Then
             Exit Sub
         Else

@@ -82,12 +82,12 @@ Partial Public Class BrJVXgrid
     ''' <summary>
     ''' Class-level Dim fields are Private, so these are reachable only from code inside this class.
     ''' </summary>
-    Dim EditDt As DataTable
+    Dim EditDt As New DataTable
     ''' <summary>
     ''' In VB.NET both mousex and mousey are Integer, not just the last name in the list.
     ''' </summary>
     Dim mousex, mousey As Integer
-    Dim RtcOUtdt As DataTable
+    Dim RtcOUtdt As New DataTable
     Dim Clb As Double
     Dim LastCol As Integer
     Dim Billrow As Integer
@@ -97,21 +97,21 @@ Partial Public Class BrJVXgrid
     Dim sSrchFlg As String
     Dim Editing As Boolean
 
-    Dim Acdata As ClassAcmas
-    Dim Brdata As ClassBrmas
-    Dim BrdataFn As ClassBrmasFn
-    Dim AcdataFn As ClassAcmasFn
-    Dim RctData As ClassJV
-    Dim RctDataFn As ClassJVFn
-    Dim Profitdata As ClassPrmas
-    Dim ProfitDataFn As ClassPrmasFn
-    Dim Repdata As ClassSalesMan
-    Dim Repdatafn As ClassSalesManFn
-    Dim SpDt As DataTable
-    Dim ColDt As DataTable
-    Dim Pbilldt As DataTable
-    Dim RtcColDt As DataTable
-    Dim Acdt As DataTable
+    Dim Acdata As New ClassAcmas
+    Dim Brdata As New ClassBrmas
+    Dim BrdataFn As New ClassBrmasFn
+    Dim AcdataFn As New ClassAcmasFn
+    Dim RctData As New ClassJV
+    Dim RctDataFn As New ClassJVFn
+    Dim Profitdata As New ClassPrmas
+    Dim ProfitDataFn As New ClassPrmasFn
+    Dim Repdata As New ClassSalesMan
+    Dim Repdatafn As New ClassSalesManFn
+    Dim SpDt As New DataTable
+    Dim ColDt As New DataTable
+    Dim Pbilldt As New DataTable
+    Dim RtcColDt As New DataTable
+    Dim Acdt As New DataTable
     Dim LastVou As Double
     Dim M_VehRDt As DataTable
 

@@ -11,7 +11,7 @@ Partial Public Class BrJVXgrid
 
 
 
-    Private Sub CmdOok_Click(sender As Object, e As EventArgs)
+    Private Sub CmdOok_Click(sender As Object, e As EventArgs) Handles CmdOok.Click
         Dim tcol As Double, jcode As String, jname As String
         Dim slno As Integer, bbno As Integer, bndx As Integer, lndx As Integer
 
@@ -106,7 +106,7 @@ Partial Public Class BrJVXgrid
     End Sub
 
 
-    Private Sub DgvOut_CellValueChanged(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DgvOut_CellValueChanged(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DgvOut.CellValueChanged
         Try
             If e.ColumnIndex = 6 Then
                 If Trim(RnullS(DgvOut.Rows(e.RowIndex).Cells("Select").Value)) = "True" Then
@@ -124,14 +124,14 @@ Partial Public Class BrJVXgrid
     End Sub
 
 
-    Private Sub DgvOut_DataError(sender As Object, e As DataGridViewDataErrorEventArgs)
+    Private Sub DgvOut_DataError(sender As Object, e As DataGridViewDataErrorEventArgs) Handles DgvOut.DataError
         Try
 
         Catch eq As Exception
 
         End Try
     End Sub
-    Private Sub DgvOut_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub DgvOut_KeyDown(sender As Object, e As KeyEventArgs) Handles DgvOut.KeyDown
         ' Escape closes the bill list without writing anything to the voucher grid.
         If e.KeyCode = Keys.Escape Then
             Esc = True
@@ -142,7 +142,7 @@ Partial Public Class BrJVXgrid
         End If
     End Sub
 
-    Private Sub DgvOut_MouseClick(sender As Object, e As System.Windows.Forms.MouseEventArgs)
+    Private Sub DgvOut_MouseClick(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles DgvOut.MouseClick
         Try
             If DgvOut.CurrentCell.ColumnIndex = 12 Then
                 ' The tick is tested as -1 here, so any other value toggles the row to ticked.

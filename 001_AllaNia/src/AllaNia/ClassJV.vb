@@ -63,6 +63,48 @@ Public Class ClassJVFn
         End Try
     End Sub
 
+    Public Sub AddMJV(ByVal tblDataObj As ClassJV, ByVal Det As String, ByVal Srv As DBService.DBService)
+        Try
+            Dim Serializer As New XmlSerializer(GetType(ClassJV))
+            Dim stbuilder As New System.IO.StringWriter()
+            Serializer.Serialize(stbuilder, tblDataObj)
+            stbuilder.Close()
+            Dim blnCheck As Boolean
+            Srv.Url = m_URL
+            blnCheck = Srv.fbAddMJV(stbuilder.ToString, Det, m_Constring, ComputerName, "SERVICE_USER", "SERVICE_PASSWORD")
+            If blnCheck = False Then
+                MessageBox.Show("Not Saved")
+            End If
+        Catch
+            MsgBox(Err.Description)
+        End Try
+    End Sub
+
+    Function Get_MVou(ByVal Srv As DBService.DBService) As Double
+        Dim vouno As Double
+        Srv.Url = m_URL
+        vouno = Srv.fvGetLastMJV(m_Constring, "SERVICE_USER", "SERVICE_PASSWORD")
+        Return vouno
+    End Function
+
+    Public Sub GetMJV(ByRef Vn As Double, ByVal Rctdata As ClassJV, ByRef Dt As DataTable, ByVal Srv As DBService.DBService)
+        Dim Dtset As New DataSet
+        Dim RsDet As New DataSet
+        Try
+            Srv.Url = m_URL
+            Dtset = Srv.fvGetMJV(m_Constring, Vn, ComputerName, RsDet, "SERVICE_USER", "SERVICE_PASSWORD")
+            If Dtset.Tables(0).Rows.Count > 0 Then
+                FillHead(Dtset.Tables(0).Rows(0), Rctdata)
+                Rctdata.VouExists = True
+            Else
+                Rctdata.VouExists = False
+            End If
+            Dt = RsDet.Tables(0)
+        Catch ex As Exception
+            MessageBox.Show(ex.Message & Environment.NewLine)
+        End Try
+    End Sub
+
     Public Function GetRPTJVVou(ByVal Vn As Double, ByVal Srv As DBService.DBService) As DataTable
         Dim Dtset As New DataSet
         Srv.Url = m_URL
