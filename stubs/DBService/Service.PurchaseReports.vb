@@ -2,8 +2,11 @@
 ' account-side purchase register (AcPurRegNew) and purchase return register (AcPretRegNew) read the
 ' purchase vouchers ('04': supplier credited on line 0, purchase and tax heads debited) and purchase
 ' return vouchers ('06': supplier debited, heads credited) of the ledger table
-' (sql/accounts.vouchers.sql) with the accounts (acmas, acaddress).
+' (sql/accounts.vouchers.sql) with the accounts (acmas, acaddress). The stock reports are given the
+' inventory catalog (m_InvConstring); the products (promas) and their stock batches (stomas) are in
+' the accounts catalog of the same year (sql/accounts.products.sql), which the master's yearmas names.
 Imports System.Globalization
+Imports System.Xml
 Imports Npgsql
 
 Namespace allaNia.DBService
@@ -58,6 +61,64 @@ Partial Public Class DBService
 
     Public Function fvGetRptACPRETREGDR(ByVal SC As String, ByVal VN As Double, ByVal VTYP As String) As DataSet
         Return PurRegParty(SC, VN, VTYP, "1")
+    End Function
+#End Region
+
+#Region "Stock reports (promas, stomas)"
+    ''' <summary>The accounts catalog of the year whose inventory catalog InvCon names (yearmas.i_data).</summary>
+    Private Function StockCon(ByVal InvCon As String) As String
+        Dim Inv As String = CatalogOf(InvCon)
+        Using Cn As NpgsqlConnection = Connect("Initial Catalog=ALLANIAMAS")
+            Dim Ac As Object = Scalar(Cn, "select yr_database from yearmas where i_data = @inv and coalesce(yr_database, '') <> '' limit 1", "inv", Inv)
+            If Ac Is Nothing OrElse IsDBNull(Ac) Then Return InvCon
+            Return "Initial Catalog=" & Trim(CStr(Ac))
+        End Using
+    End Function
+
+    ' The list a stock report is chosen by: C companies (PM_CC), G groups (PM_IG), T sub groups (PM_SG).
+    Private Function StockListOf(ByVal Opt As String) As String()
+        Select Case UCase(Trim(Opt))
+            Case "G" : Return New String() {"genmas", "ge_cod", "ge_nm", "pm_ig"}
+            Case "T" : Return New String() {"sgroup", "sg_cod", "sg_nm", "pm_sg"}
+            Case Else : Return New String() {"commas", "cm_cod", "cm_nm", "pm_cc"}
+        End Select
+    End Function
+
+    ''' <summary>The codes ticked (Sel) in the list the client sends as DataTable XML (code, Name, Sel).</summary>
+    Private Function StockListCodes(ByVal List As String) As String()
+        Dim Codes As New List(Of String)
+        If Trim(List) = "" Then Return Codes.ToArray()
+        Dim Doc As New XmlDocument
+        Doc.LoadXml(List)
+        For Each N As XmlNode In Doc.DocumentElement.ChildNodes
+            Dim C As XmlNode = N.Item("code")
+            Dim Sel As XmlNode = N.Item("Sel")
+            If C Is Nothing Then Continue For
+            If Sel IsNot Nothing AndAlso LCase(Trim(Sel.InnerText)) <> "true" Then Continue For
+            Codes.Add(UCase(Trim(C.InnerText)))
+        Next
+        Return Codes.ToArray()
+    End Function
+
+    ''' <summary>The companies (C), groups (G) or sub groups (T) a stock report lists: code, Name.</summary>
+    Public Function fvGetRPTLIST(ByVal sCons As String, ByVal Opt As String, ByVal Wusr As String, ByVal Wpwd As String) As DataSet
+        Dim L() As String = StockListOf(Opt)
+        Return GetDataSet(StockCon(sCons), "select " & L(1) & " as code, " & L(2) & " as ""Name"" from " & L(0) & " order by " & L(2))
+    End Function
+
+    ''' <summary>
+    ''' The batch-wise stock: each batch in stock (stomas, quantity in loose units) of the products of
+    ''' the ticked companies, groups or sub groups, in branch Brcod ("" every branch), received by Dt.
+    ''' </summary>
+    Public Function fvGetBatchStock(ByVal Scon As String, ByVal Dt As String, ByVal Opt As String, ByVal List As String, ByVal Brcod As String, ByVal wusr As String, ByVal wpwd As String) As DataSet
+        Dim L() As String = StockListOf(Opt)
+        Return GetDataSet(StockCon(Scon), "select coalesce(g." & L(2) & ", p." & L(3) & ") as ""NAME"", p.pm_cod as ""PM_COD"", p.pm_nm, " &
+            "coalesce(p.pm_un, 1) as pm_un, s.st_brcod, s.st_bn, s.st_exp, s.st_rn, s.st_bdt, s.st_qty, s.st_prt, s.st_srt, s.st_mrp, " &
+            "s.st_qty * coalesce(s.st_prt, 0) / case when coalesce(p.pm_un, 0) = 0 then 1 else p.pm_un end as st_value " &
+            "from stomas s join promas p on p.pm_cod = s.st_cod left join " & L(0) & " g on g." & L(1) & " = p." & L(3) & " " &
+            "where s.st_qty <> 0 and upper(p." & L(3) & "::text) = any(@codes) and (@bc = '' or s.st_brcod = @bc) " &
+            "and (s.st_dt is null or s.st_dt < @dt) order by 1, p.pm_nm, s.st_id",
+            "codes", StockListCodes(List), "bc", UCase(Trim(Brcod)), "dt", StmDate(Dt).AddDays(1))
     End Function
 #End Region
 
