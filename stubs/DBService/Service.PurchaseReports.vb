@@ -122,14 +122,14 @@ Partial Public Class DBService
     End Function
     ' An expiry as stomas keeps it (dd-MM-yyyy, dd/MM/yyyy or yyyy-MM-dd text), as a date.
     Private Const StockExpiry As String = "(case when s.st_exp ~ '^[0-9]{1,2}[-/][0-9]{1,2}[-/][0-9]{4}' then to_date(replace(s.st_exp::text, '/', '-'), 'DD-MM-YYYY') " &
-        "when s.st_exp ~ '^[0-9]{4}[-/][0-9]{1,2}[-/][0-9]{1,2}' then to_date(replace(s.st_exp::text, '/', '-'), 'YYYY-MM-DD') end)"
+        "when s.st_exp ~ '^[0-9]{4}[-/][0-9]{1,2}[-/][0-9]{1,2}' then to_date(replace(s.st_exp::text, '/', '-'), 'YYYY-MM-DD') end)::timestamp"
 
     ''' <summary>
     ''' The expiry list: each batch in stock in branch Brcod ("" every branch) whose expiry falls from
     ''' Dtf to Dtt; Opt 1 only the batches bought from supplier sCode (ST_SUP).
     ''' </summary>
     Public Function fvGetExpList(ByVal sCons As String, ByVal Dtf As String, ByVal Dtt As String, ByVal Opt As Integer, ByVal sCode As String, ByVal Brcod As String, ByVal Wusr As String, ByVal Wpwd As String) As DataSet
-        Return GetDataSet(StockCon(sCons), "select p.pm_cod as ""PM_COD"", p.pm_nm, s.st_brcod, s.st_bn, " & StockExpiry & " as st_expdt, " &
+        Return GetDataSet(StockCon(sCons), "select p.pm_cod, p.pm_nm, s.st_brcod, s.st_bn, " & StockExpiry & " as st_expdt, " &
             "s.st_qty / case when coalesce(p.pm_un, 0) = 0 then 1 else p.pm_un end as st_qty, s.st_prt, s.st_mrp, s.st_sup, a.ac_nm " &
             "from stomas s join promas p on p.pm_cod = s.st_cod left join acmas a on a.ac_cod = s.st_sup " &
             "where s.st_qty <> 0 and " & StockExpiry & " between @f and @t and (@bc = '' or s.st_brcod = @bc) " &
