@@ -14,6 +14,7 @@ rc=0
 vb=tests/AllaNia.Tests/bin/Debug/net48
 cp "$pkgs"/xunit.runner.console/2.9.3/tools/net48/* "$vb/"
 xvfb-run -a -s "-screen 0 1280x1024x24" mono "$vb/xunit.console.exe" "$vb/AllaNia.Tests.dll" -noappdomain -xml "$out/vb.xml" || rc=1
+[ -s "$out/vb.xml" ] || { echo "The VB test runner ended without results"; echo '<assembly failed="1" />' >"$out/vb.xml"; }
 for p in tests/*/*.csproj; do
   [ -e "$p" ] || continue
   n=$(basename "$p" .csproj)

@@ -12,6 +12,7 @@ Public Class MenuTests
                    For Each item In items
                        ' Unit Selection starts the program over: its own tests cover it.
                        If item.Text.Contains("Unit Selection") Then Continue For
+                       Ui.Errors.Clear()
                        Try
                            item.PerformClick()
                            For i = 1 To 5
@@ -20,6 +21,9 @@ Public Class MenuTests
                        Catch ex As Exception
                            failures.Add(item.Text & ": " & ex.GetBaseException().Message)
                        End Try
+                       For Each ex In Ui.Errors
+                           failures.Add(item.Text & ": " & ex.GetBaseException().Message)
+                       Next
                        For Each child In m.MdiChildren.ToList()
                            child.Close()
                            child.Dispose()

@@ -15,9 +15,13 @@ Public NotInheritable Class Ui
     Public Shared ReadOnly Messages As New List(Of String)
     ''' <summary>When set, a modal window of the program is closed as soon as it shows.</summary>
     Public Shared CloseModalForms As Boolean
+    ''' <summary>Exceptions that WinForms routed to Application.ThreadException (a form's Load, say).</summary>
+    Public Shared ReadOnly Errors As New List(Of Exception)
 
     Private Shared Sub EnsureThread()
         If Marshal IsNot Nothing Then Return
+        Application.SetUnhandledExceptionMode(UnhandledExceptionMode.CatchException)
+        AddHandler Application.ThreadException, Sub(o, e) Errors.Add(e.Exception)
         Dim t As New Thread(Sub()
                                 Dim c As New Control()
                                 Dim h = c.Handle

@@ -60,6 +60,8 @@ Public Class AppLogin
             m_BranchCode = ""
         End If
         BrdataFn.GetBrmas(m_DefaultBranch, Brdata, Me.DbService1)
+        ' The branch's business unit is the unit the reports open with.
+        m_unit = Brdata.Bunit
 
         Mainform.Show()
         Me.Close()

@@ -285,5 +285,7 @@ Partial Public Class MainFormOLD
 
 
 
+
+
 End Class
 End Namespace

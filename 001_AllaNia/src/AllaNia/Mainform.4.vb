@@ -817,5 +817,11 @@ Partial Public Class Mainform
 
 
 
+
+
+
+
+
+
 End Class
 End Namespace

@@ -539,5 +539,10 @@ Partial Public Class Mainform
 
 
 
+
+
+
+
+
 End Class
 End Namespace
