@@ -8,6 +8,8 @@ dotnet build AllaNia.sln -v q -clp:NoSummary -nologo || exit 1
 bash stubs/DBService/start.sh || exit 1
 pkgs=$(dotnet nuget locals global-packages -l | sed 's/^global-packages: //')
 export MONO_IOMAP=all
+# The program's regional settings: its code writes and reads dates as dd/MM/yyyy.
+export LANG=en_GB.UTF-8
 out=$(mktemp -d)
 rc=0
 # The runner goes beside the tests, so that Application.StartupPath is the folder with the program's files.

@@ -12,6 +12,8 @@ Public Class MenuTests
                    For Each item In items
                        ' Unit Selection starts the program over: its own tests cover it.
                        If item.Text.Contains("Unit Selection") Then Continue For
+                       ' Help > Contents starts the Windows calculator, which isn't here.
+                       If item Is m.ContentsToolStripMenuItem Then Continue For
                        Ui.Errors.Clear()
                        Try
                            item.PerformClick()
@@ -19,10 +21,10 @@ Public Class MenuTests
                                Application.DoEvents()
                            Next
                        Catch ex As Exception
-                           failures.Add(item.Text & ": " & ex.GetBaseException().Message)
+                           failures.Add(Describe(item, ex))
                        End Try
                        For Each ex In Ui.Errors
-                           failures.Add(item.Text & ": " & ex.GetBaseException().Message)
+                           failures.Add(Describe(item, ex))
                        Next
                        For Each child In m.MdiChildren.ToList()
                            child.Close()
@@ -36,6 +38,13 @@ Public Class MenuTests
                    Assert.True(failures.Count = 0, String.Join(Environment.NewLine, failures))
                End Sub)
     End Sub
+
+    ''' <summary>The item, the message and the program's line that raised it.</summary>
+    Private Shared Function Describe(item As ToolStripMenuItem, ex As Exception) As String
+        Dim b = ex.GetBaseException()
+        Dim at = If(b.StackTrace, "").Split(ControlChars.Lf).FirstOrDefault(Function(l) l.Contains("allaNia."))
+        Return item.Text & ": " & b.Message & " " & Trim(at)
+    End Function
 
     Private Shared Iterator Function Leaves(item As ToolStripMenuItem) As IEnumerable(Of ToolStripMenuItem)
         Dim subs = item.DropDownItems.OfType(Of ToolStripMenuItem)().ToList()

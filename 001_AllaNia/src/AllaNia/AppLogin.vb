@@ -44,8 +44,8 @@ Public Class AppLogin
         m_Editvoucher = Userdata.EditVoucher
         m_Backdays = Userdata.Backdays
         m_Editrights = IIf(Userdata.Editrate = 1, True, False)
-        ' GetUser took the login date from the server.
-        m_Date = m_logedinDate
+        ' GetUser took the login date (and time) from the server; the working date is its day.
+        m_Date = m_logedinDate.Date
         M_Macid = ComputerName()
 
         Me.DbService1.Url = m_URL

@@ -287,5 +287,7 @@ Partial Public Class MainFormOLD
 
 
 
+
+
 End Class
 End Namespace

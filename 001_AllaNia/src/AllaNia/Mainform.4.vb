@@ -823,5 +823,11 @@ Partial Public Class Mainform
 
 
 
+
+
+
+
+
+
 End Class
 End Namespace

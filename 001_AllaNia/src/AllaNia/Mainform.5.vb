@@ -544,5 +544,10 @@ Partial Public Class Mainform
 
 
 
+
+
+
+
+
 End Class
 End Namespace
