@@ -15,6 +15,8 @@ Public NotInheritable Class Ui
     Public Shared ReadOnly Messages As New List(Of String)
     ''' <summary>When set, a modal window of the program is closed as soon as it shows.</summary>
     Public Shared CloseModalForms As Boolean
+    ''' <summary>When set, a message box asking Yes or No (or OK or Cancel) is answered Yes (OK).</summary>
+    Public Shared AnswerYes As Boolean
     ''' <summary>Exceptions that WinForms routed to Application.ThreadException (a form's Load, say).</summary>
     Public Shared ReadOnly Errors As New List(Of Exception)
 
@@ -45,6 +47,11 @@ Public NotInheritable Class Ui
                 SyncLock Messages
                     Messages.Add(CStr(fi?.GetValue(f)))
                 End SyncLock
+                Dim yes = f.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Yes" OrElse b.Text.Replace("&", "") = "OK")
+                If AnswerYes AndAlso yes IsNot Nothing Then
+                    yes.PerformClick()
+                    Exit For
+                End If
                 f.Close()
                 Exit For
             ElseIf CloseModalForms AndAlso f.Modal Then
