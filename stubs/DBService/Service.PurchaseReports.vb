@@ -136,6 +136,19 @@ Partial Public Class DBService
             "and (@opt <> 1 or s.st_sup = @sup) order by 5, p.pm_nm",
             "f", StmDate(Dtf), "t", StmDate(Dtt), "bc", UCase(Trim(Brcod)), "opt", Opt, "sup", Trim(sCode))
     End Function
+    ''' <summary>
+    ''' The branch-wise stock: per product of the ticked companies, groups or sub groups and per
+    ''' branch, the stock (stomas, in loose units) of the batches received by Dt.
+    ''' </summary>
+    Public Function fvGetBranchStockstatement(ByVal Scon As String, ByVal Dt As String, ByVal Opt As String, ByVal List As String, ByVal wusr As String, ByVal wpwd As String) As DataSet
+        Dim L() As String = StockListOf(Opt)
+        Return GetDataSet(StockCon(Scon), "select coalesce(min(g." & L(2) & "), p." & L(3) & ") as ""NAME"", p.pm_cod, p.pm_nm, coalesce(p.pm_un, 1) as pm_un, " &
+            "s.st_brcod, sum(s.st_qty) as st_qty from stomas s join promas p on p.pm_cod = s.st_cod " &
+            "left join " & L(0) & " g on g." & L(1) & " = p." & L(3) & " " &
+            "where upper(p." & L(3) & "::text) = any(@codes) and (s.st_dt is null or s.st_dt < @dt) " &
+            "group by p." & L(3) & ", p.pm_cod, p.pm_nm, p.pm_un, s.st_brcod having sum(s.st_qty) <> 0 order by 1, p.pm_nm, s.st_brcod",
+            "codes", StockListCodes(List), "dt", StmDate(Dt).AddDays(1))
+    End Function
 #End Region
 
 End Class
