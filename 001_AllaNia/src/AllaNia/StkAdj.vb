@@ -189,8 +189,8 @@ Public Class StkAdj
             For i = 1 To m_rssp.Columns.Count - 1
                 Lvi.SubItems.Add(RnullS(row(i)))
             Next
-            ' Column 4 of the stock result is summed as the total shown in LblStock.
-            w_sTotal = w_sTotal + rnull(row(4))
+            ' Column 6 of the stock result (st_qty) is summed as the total shown in LblStock.
+            w_sTotal = w_sTotal + rnull(row(6))
 
         Next
 
