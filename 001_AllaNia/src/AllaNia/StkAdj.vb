@@ -29,7 +29,7 @@ Public Class StkAdj
         On Error Resume Next
         If Editing = True Then
             With SpBilldata
-                MskDate.Text = .Sbdt
+                MskDate.Value = .Sbdt
 
             End With
         End If
@@ -363,7 +363,7 @@ Public Class StkAdj
         M_SpDt.WriteXml(str)
         With SpBilldata
             .Sbhvn = Val(txtVouNo.Text)
-            .Sbdt = MskDate.Text
+            .Sbdt = MskDate.Value
             .Sbhbc = txtBranch.Text
             .Sbhvn = txtVouNo.Text
             .Spdet = str.ToString()
@@ -381,7 +381,7 @@ Public Class StkAdj
 
     Private Sub ClearAll()
 
-        MskDate.Text = m_Date
+        MskDate.Value = m_Date
         txtVouNo.Text = SpBilldataFn.GetVouno()
         ' SpDt is the grid's data source after Scatter or AddtoGrid, so clearing it empties the
         ' grid.
