@@ -120,5 +120,18 @@ Partial Public Class DBService
             "st_bn, st_qty from adjhead join adjdet on ad_vn = ah_vn left join promas on pm_cod = ad_cod left join stomas on st_id = ad_stid " &
             "where ah_flg = 'Y' and ah_billno = @no and ah_brcod = @br order by ad_slno", "no", Trim(Billno), "br", Trim(Brcod))
     End Function
+
+    ''' <summary>
+    ''' One product's stock in each branch (all branches when Brcod is empty): Branch, Pack
+    ''' (PM_UN), Stock in whole packs and the Loose units over them.
+    ''' </summary>
+    Public Function fvGetBRSTOCKVIEW(ByVal sc As String, ByVal Brcod As String, ByVal sCode As String) As DataSet
+        Return GetDataSet(sc, "select br_nm as ""Branch"", coalesce(nullif(pm_un, 0), 1) as ""Pack"", " &
+            "floor(sum(coalesce(st_qty, 0)) / coalesce(nullif(pm_un, 0), 1)) as ""Stock"", " &
+            "sum(coalesce(st_qty, 0)) - floor(sum(coalesce(st_qty, 0)) / coalesce(nullif(pm_un, 0), 1)) * coalesce(nullif(pm_un, 0), 1) as ""Loose"" " &
+            "from stomas join brmas on br_cod = st_brcod left join promas on pm_cod = st_cod " &
+            "where st_cod = @code and (@br = '' or st_brcod = @br) group by br_cod, br_nm, pm_un order by br_cod",
+            "code", Trim(sCode), "br", Trim(Brcod))
+    End Function
 End Class
 End Namespace

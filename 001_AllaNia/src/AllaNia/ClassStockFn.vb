@@ -44,5 +44,19 @@ Public Class ClassStockFn
             MessageBox.Show(ex.Message + Environment.NewLine)
         End Try
     End Sub
+
+    ''' <summary>
+    ''' Dt receives the product's stock in each branch (Branch, Pack, Stock in packs, Loose units).
+    ''' </summary>
+    Public Sub GetBrStockView(ByVal Pmcod As String, ByRef Dt As DataTable)
+        Dim ds As New DataSet
+        Try
+            Srv.Url = m_URL
+            ds = Srv.fvGetBRSTOCKVIEW(m_Constring, "", Pmcod)
+            Dt = ds.Tables(0)
+        Catch ex As Exception
+            MessageBox.Show(ex.Message + Environment.NewLine)
+        End Try
+    End Sub
 End Class
 End Namespace

@@ -17,8 +17,8 @@ Partial Public Class Indent
     Dim Lms1 As Double
     Dim Lms2 As Double
     Dim Editing As Boolean
-    Dim RctData As ClassReord
-    Dim RctdataFn As ClassReordFn
+    Dim RctData As New ClassReord
+    Dim RctdataFn As New ClassReordFn
     Dim Dt As DataTable
     Dim Supdata As New ClassAcmas
     Dim SupdataFn As New ClassAcmasFn
