@@ -297,7 +297,7 @@ Partial Public Class RFP
                     KtFlex1.TextMatrix(r, 10) = Trim(TransformN(gr, 12, m_IDecpos, True))
                     KtFlex1.TextMatrix(r, 13) = Trim(TransformN(Prodis, 12, m_IDecpos, True))
                     KtFlex1.TextMatrix(r, 14) = Trim(TransformN(SRPTAX, 12, m_IDecpos, True))
-                    KtFlex1.TextMatrix(r, 22) = Trim(TransformN(NonGstCalc, 12, m_IDecpos, True))
+                    KtFlex1.TextMatrix(r, 22) = Trim(TransformN(SRPTAX, 12, m_IDecpos, True))
                 End If
 
             Next
