@@ -133,5 +133,105 @@ Partial Public Class DBService
             "where st_cod = @code and (@br = '' or st_brcod = @br) group by br_cod, br_nm, pm_un order by br_cod",
             "code", Trim(sCode), "br", Trim(Brcod))
     End Function
+
+    ''' <summary>The branch's next indent voucher number.</summary>
+    Public Function fvGetLastINDENTVou(ByVal sc As String, ByVal brcod As String) As String
+        Using Cn As NpgsqlConnection = Connect(sc)
+            Return CStr(Scalar(Cn, "select (coalesce(max(bi_vno), 0) + 1)::text from brindent where bi_brcod = @br", "br", Trim(brcod)))
+        End Using
+    End Function
+
+    ''' <summary>
+    ''' Writes an indent (Ts: ClassReord; Tdet: its lines as DocumentElement/Table with the RO_
+    ''' columns) as pending or approved (Flg "A"). An approved indent is kept as it is. Returns the
+    ''' voucher number, or 0 when nothing was written.
+    ''' </summary>
+    Private Function SaveIndent(ByVal Ts As String, ByVal Tdet As String, ByVal sc As String, ByVal Usr As String, ByVal Approve As Boolean) As Integer
+        Dim X As New XmlData(Ts)
+        Dim Br As String = X.Text("Trhbc")
+        Dim Vn As Integer = X.Int("Trhvn")
+        Dim Dt As Date = XmlConvert.ToDateTime(X.Text("Trhbilldt"), XmlDateTimeSerializationMode.Unspecified).Date
+        Using Cn As NpgsqlConnection = Connect(sc)
+            Using Tx As NpgsqlTransaction = Cn.BeginTransaction()
+                If Vn <= 0 Then Vn = CInt(Scalar(Cn, "select coalesce(max(bi_vno), 0) + 1 from brindent where bi_brcod = @br", "br", Br))
+                Dim Flg As Object = Scalar(Cn, "select bi_flg from brindent where bi_brcod = @br and bi_vno = @vn", "br", Br, "vn", Vn)
+                If Flg IsNot Nothing AndAlso CStr(Flg) = "A" Then Return 0
+                Run(Cn, "delete from brindentdet where bi_brcod = @br and bi_vno = @vn", "br", Br, "vn", Vn)
+                Run(Cn, "delete from brindent where bi_brcod = @br and bi_vno = @vn", "br", Br, "vn", Vn)
+                Run(Cn, "insert into brindent (bi_vno, bi_brcod, bi_dt, bi_sucod, bi_rem, bi_flg, bi_usr) values (@vn, @br, @dt, @su, @rem, @flg, @usr)",
+                    "vn", Vn, "br", Br, "dt", Dt, "su", X.Text("Trhsucod"), "rem", X.Text("Remark"), "flg", If(Approve, "A", "N"), "usr", Usr)
+                For Each R As XmlData In TableRows(Tdet)
+                    If R.Text("RO_PC") = "" Then Continue For
+                    Run(Cn, "insert into brindentdet (bi_vno, bi_brcod, bi_sno, bi_pmcod, bi_psales, bi_stk, bi_tra, bi_sqty, bi_qty, bi_rt, bi_rem, " &
+                        "bi_cms, bi_lms1, bi_lms2, bi_lms3, bi_lms6, bi_lms12, bi_stostk, bi_cmnm, bi_cat, bi_generic, bi_sunm) values (@vn, @br, @sno, @pc, " &
+                        "@psales, @stk, @git, @sqty, @qty, @rt, @rem, @cms, @l1, @l2, @l3, @l6, @l12, @sto, @cm, @cat, @gen, @sunm)",
+                        "vn", Vn, "br", Br, "sno", R.Int("RO_SNO"), "pc", R.Text("RO_PC"), "psales", R.Num("RO_PSALES"), "stk", R.Num("RO_STK"),
+                        "git", R.Num("RO_GIT"), "sqty", R.Num("RO_SQTY"), "qty", R.Num("RO_QTY"), "rt", R.Num("RO_RT"), "rem", R.Text("RO_REM"),
+                        "cms", R.Num("RO_CMS"), "l1", R.Num("RO_LMS1"), "l2", R.Num("RO_LMS2"), "l3", R.Num("RO_LMS3"), "l6", R.Num("RO_LMS6"),
+                        "l12", R.Num("RO_LMS12"), "sto", R.Num("RO_STOSTK"), "cm", R.Text("RO_CMNM"), "cat", R.Text("RO_CATNM"),
+                        "gen", R.Text("RO_GENERIC"), "sunm", R.Text("RO_SUNM"))
+                Next
+                Tx.Commit()
+            End Using
+        End Using
+        Return Vn
+    End Function
+
+    ''' <summary>Saves a pending indent; returns its voucher number (0 when it is approved already).</summary>
+    Public Function fbAddINDENT(ByVal Ts As String, ByVal Tdet As String, ByVal sc As String, ByVal Usr As String) As Double
+        Return SaveIndent(Ts, Tdet, sc, Usr, False)
+    End Function
+
+    ''' <summary>Saves and approves an indent; returns its number, by which its report is asked for.</summary>
+    Public Function fbUPDINDENT(ByVal Ts As String, ByVal Tdet As String, ByVal sc As String, ByVal Usr As String) As String
+        Dim Vn As Integer = SaveIndent(Ts, Tdet, sc, Usr, True)
+        If Vn = 0 Then Return ""
+        Return CStr(Vn)
+    End Function
+
+    ''' <summary>
+    ''' The indent DVn of the branch: one row per line, each with the head (RH_ columns, as
+    ''' ClassReordFn reads them), the line (BI_) and the product's name, pack and order level.
+    ''' </summary>
+    Public Function fvGetINDENT(ByVal sc As String, ByVal DVn As String, ByVal BRCOD As String) As DataSet
+        Dim Vn As Integer
+        If Not Integer.TryParse(Trim(DVn), Vn) Then Vn = 0
+        Return GetDataSet(sc, "select h.bi_vno as rh_vn, h.bi_brcod as rh_bc, h.bi_dt as rh_dt, h.bi_sucod as rh_sucod, h.bi_vno::text as rh_no, " &
+            "'' as rh_ref, '' as rh_cperson, h.bi_rem as rh_notes, h.bi_flg as rh_flg, ac_nm as su_nm, d.bi_sno, d.bi_pmcod, pm_nm, pm_un, pm_stl, " &
+            "d.bi_psales, d.bi_stk, d.bi_tra, d.bi_sqty, d.bi_qty, d.bi_rt, d.bi_rem, d.bi_cms, d.bi_lms1, d.bi_lms2, d.bi_lms3, d.bi_lms6, d.bi_lms12, " &
+            "d.bi_stostk, d.bi_cmnm, d.bi_cat, d.bi_generic, d.bi_sunm " &
+            "from brindent h join brindentdet d on d.bi_brcod = h.bi_brcod and d.bi_vno = h.bi_vno left join promas on pm_cod = d.bi_pmcod " &
+            "left join acmas on ac_cod = h.bi_sucod where h.bi_brcod = @br and h.bi_vno = @vn order by d.bi_sno",
+            "br", Trim(BRCOD), "vn", Vn)
+    End Function
+
+    ''' <summary>The branch's pending indents (BI_DT, BI_VNO, SU_NM, BI_REM).</summary>
+    Public Function fvGetIndentPending(ByVal sc As String, ByVal BRCOD As String) As DataSet
+        Return GetDataSet(sc, "select bi_dt as ""BI_DT"", bi_vno as ""BI_VNO"", ac_nm as ""SU_NM"", bi_rem as ""BI_REM"" from brindent " &
+            "left join acmas on ac_cod = bi_sucod where bi_brcod = @br and bi_flg <> 'A' order by bi_vno", "br", Trim(BRCOD))
+    End Function
+
+    ''' <summary>Deletes the branch's pending indent VOUNO; False when there is no such pending indent.</summary>
+    Public Function fBDeleteIndent(ByVal sc As String, ByVal VOUNO As Double, ByVal BRCOD As String) As Boolean
+        Using Cn As NpgsqlConnection = Connect(sc)
+            Using Tx As NpgsqlTransaction = Cn.BeginTransaction()
+                If Run(Cn, "delete from brindent where bi_brcod = @br and bi_vno = @vn and bi_flg <> 'A'", "br", Trim(BRCOD), "vn", CInt(VOUNO)) = 0 Then Return False
+                Run(Cn, "delete from brindentdet where bi_brcod = @br and bi_vno = @vn", "br", Trim(BRCOD), "vn", CInt(VOUNO))
+                Tx.Commit()
+            End Using
+        End Using
+        Return True
+    End Function
+
+    ''' <summary>The indent Billno of the branch for its report: one row per line (ID_QTY is the order quantity).</summary>
+    Public Function fvRptINDENT(ByVal sConnStr As String, ByVal Billno As String, ByVal BRCOD As String) As DataSet
+        Dim Vn As Integer
+        If Not Integer.TryParse(Trim(Billno), Vn) Then Vn = 0
+        Return GetDataSet(sConnStr, "select h.bi_vno as ""ID_NO"", h.bi_dt as ""ID_DT"", br_nm as ""BRANCH"", ac_nm as ""SUPPLIER"", d.bi_sno as ""ID_SNO"", " &
+            "d.bi_pmcod as ""ID_PMCOD"", pm_nm as ""PM_NM"", pm_un as ""PM_UN"", d.bi_stk as ""ID_STK"", d.bi_qty as ""ID_QTY"", d.bi_rt as ""ID_RT"", " &
+            "d.bi_rem as ""ID_REM"" from brindent h join brindentdet d on d.bi_brcod = h.bi_brcod and d.bi_vno = h.bi_vno " &
+            "left join promas on pm_cod = d.bi_pmcod left join acmas on ac_cod = h.bi_sucod left join brmas on br_cod = h.bi_brcod " &
+            "where h.bi_brcod = @br and h.bi_vno = @vn order by d.bi_sno", "br", Trim(BRCOD), "vn", Vn)
+    End Function
 End Class
 End Namespace

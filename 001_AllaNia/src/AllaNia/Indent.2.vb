@@ -87,7 +87,7 @@ Partial Public Class Indent
         syscFn.GET_SETTINGS(Sysc, Srv)
         With RctData
             .Remark = Trim(TxtRem.Text)
-            .Trhbilldt = DtpBdt.Text
+            .Trhbilldt = DtpBdt.Value
             .Trhsucod = txtSupCode.Text
             .Trhbc = txtBranch.Text
             .Trhvn = txtVouNo.Text
@@ -103,7 +103,7 @@ Partial Public Class Indent
     End Function
     Private Sub ClearAll()
         Clearwarning()
-        DtpBdt.Text = Now
+        DtpBdt.Value = Now
         TxtInto.Text = ""
         txtSupCode.Text = ""
         lblSuplier.Text = ""

@@ -82,7 +82,7 @@ Partial Public Class Indent
             Cnt = 0
             If Editing = True Then
                 With RctData
-                    DtpBdt.Text = .Trhbilldt
+                    DtpBdt.Value = .Trhbilldt
                     TxtRem.Text = .Remark
                     txtSupCode.Text = .Trhsucod
                     txtBranch.Text = .Trhbc
