@@ -7,7 +7,7 @@ Namespace allaNia
 Partial Public Class Indent
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Sub SpRct_Load(sender As Object, e As EventArgs)
+    Private Sub SpRct_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.Size = System.Windows.Forms.Screen.PrimaryScreen.WorkingArea.Size
         KtFlex1.Width = Me.Width - 75
         KtFlex1.Height = Me.Height - 400

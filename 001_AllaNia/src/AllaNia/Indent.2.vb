@@ -356,11 +356,11 @@ Partial Public Class Indent
         Scatter()
     End Sub
 
-    Private Sub Reord_Activated(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Reord_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         ' The form is maximized each time it is activated.
         Me.WindowState = FormWindowState.Maximized
     End Sub
-    Private Sub SpRct_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub SpRct_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Try
             m_globalformname = ""
             ' Validation is turned off so handlers such as the voucher check cannot cancel the
@@ -372,7 +372,7 @@ Partial Public Class Indent
         End Try
     End Sub
 
-    Private Sub SpRct_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub SpRct_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
 
             If MsgBox("Do You Want to Exit", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2) = MsgBoxResult.Yes Then
@@ -391,7 +391,7 @@ Partial Public Class Indent
             System.Windows.Forms.SendKeys.Send("{tab}")
         End If
     End Sub
-    Private Sub SpRct_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub SpRct_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         ' Semicolons are not allowed in typed text.
         If e.KeyChar = ";" Then
             e.KeyChar = ""
