@@ -149,6 +149,21 @@ Partial Public Class DBService
             "group by p." & L(3) & ", p.pm_cod, p.pm_nm, p.pm_un, s.st_brcod having sum(s.st_qty) <> 0 order by 1, p.pm_nm, s.st_brcod",
             "codes", StockListCodes(List), "dt", StmDate(Dt).AddDays(1))
     End Function
+    ''' <summary>
+    ''' The stock adjustment register: the lines of the posted stock adjustments (adjhead, adjdet of
+    ''' sql/accounts.Purchase.sql) dated Dtfr to Dtto in branch Brcod ("" every branch), each with the
+    ''' packs and loose units added and taken off, the net in loose units and its value at the rate.
+    ''' </summary>
+    Public Function fvGetStkAdjReg(ByVal S As String, ByVal Dtfr As String, ByVal Dtto As String, ByVal Brcod As String) As DataSet
+        Return GetDataSet(S, "select h.ah_billno, h.ah_dt, h.ah_brcod, d.ad_slno, d.ad_cod, p.pm_nm, coalesce(nullif(p.pm_un, 0), 1) as pm_un, st.st_bn, " &
+            "d.ad_rate, d.ad_aqty, d.ad_alqty, d.ad_mqty, d.ad_mlqty, " &
+            "(d.ad_aqty - d.ad_mqty) * coalesce(nullif(p.pm_un, 0), 1) + d.ad_alqty - d.ad_mlqty as ad_netqty, " &
+            "((d.ad_aqty - d.ad_mqty) + (d.ad_alqty - d.ad_mlqty) / coalesce(nullif(p.pm_un, 0), 1)) * coalesce(d.ad_rate, 0) as ad_value " &
+            "from adjhead h join adjdet d on d.ad_vn = h.ah_vn left join promas p on p.pm_cod = d.ad_cod left join stomas st on st.st_id = d.ad_stid " &
+            "where h.ah_flg = 'Y' and h.ah_dt >= @f and h.ah_dt < @t and (@bc = '' or h.ah_brcod = @bc) " &
+            "order by h.ah_dt, h.ah_brcod, h.ah_vn, d.ad_slno",
+            "f", StmDate(Dtfr), "t", StmDate(Dtto).AddDays(1), "bc", UCase(Trim(Brcod)))
+    End Function
 #End Region
 
 End Class
