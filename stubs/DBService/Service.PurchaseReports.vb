@@ -164,6 +164,21 @@ Partial Public Class DBService
             "order by h.ah_dt, h.ah_brcod, h.ah_vn, d.ad_slno",
             "f", StmDate(Dtfr), "t", StmDate(Dtto).AddDays(1), "bc", UCase(Trim(Brcod)))
     End Function
+    ''' <summary>
+    ''' The indent report: the lines of the branch indents (brindent, brindentdet of
+    ''' sql/accounts.Purchase.sql) dated Dtf to Dtto; Opt 0 every indent, 1 the pending ones, 2 the
+    ''' approved ones; store 0 the indents of branch Brcod, 1 those of every branch.
+    ''' </summary>
+    Public Function fvGetIndentReport(ByVal SC As String, ByVal Dtf As String, ByVal Dtto As String, ByVal Opt As Integer, ByVal Brcod As String, ByVal store As Integer) As DataSet
+        Return GetDataSet(SC, "select h.bi_vno, h.bi_dt, h.bi_brcod, b.br_nm, a.ac_nm, d.bi_sno, d.bi_pmcod, p.pm_nm, p.pm_un, d.bi_stk, d.bi_qty, d.bi_rt, " &
+            "d.bi_qty * coalesce(d.bi_rt, 0) as bi_value, case when h.bi_flg = 'A' then 'Approved' else 'Pending' end as bi_status " &
+            "from brindent h join brindentdet d on d.bi_brcod = h.bi_brcod and d.bi_vno = h.bi_vno " &
+            "left join promas p on p.pm_cod = d.bi_pmcod left join acmas a on a.ac_cod = h.bi_sucod left join brmas b on b.br_cod = h.bi_brcod " &
+            "where h.bi_dt >= @f and h.bi_dt < @t and (@store = 1 or h.bi_brcod = @bc) " &
+            "and (@opt = 0 or (@opt = 1 and h.bi_flg <> 'A') or (@opt = 2 and h.bi_flg = 'A')) " &
+            "order by h.bi_dt, h.bi_brcod, h.bi_vno, d.bi_sno",
+            "f", StmDate(Dtf), "t", StmDate(Dtto).AddDays(1), "store", store, "bc", UCase(Trim(Brcod)), "opt", Opt)
+    End Function
 #End Region
 
 End Class
