@@ -60,4 +60,16 @@ Public Class StartTests
                    Assert.False(m.TrnMenu.Available)
                End Sub)
     End Sub
+    <Fact>
+    Public Sub Closing_the_main_window_ends_the_program()
+        ' The program's own process: AllaNia.EndTest logs in and closes Mainform.
+        Dim exe = IO.Path.Combine(IO.Path.GetDirectoryName(GetType(StartTests).Assembly.Location), "AllaNia.EndTest.exe")
+        Dim p As New Process With {.StartInfo = New ProcessStartInfo("mono", """" & exe & """") With {.UseShellExecute = False, .RedirectStandardOutput = True}}
+        p.Start()
+        Dim output = p.StandardOutput.ReadToEnd()
+        Assert.True(p.WaitForExit(60000))
+        Assert.Contains("MAIN", output)
+        Assert.DoesNotContain("ALIVE", output)
+        Assert.Equal(0, p.ExitCode)
+    End Sub
 End Class
