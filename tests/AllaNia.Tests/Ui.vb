@@ -17,6 +17,8 @@ Public NotInheritable Class Ui
     Public Shared CloseModalForms As Boolean
     ''' <summary>When set, a message box asking Yes or No (or OK or Cancel) is answered Yes (OK).</summary>
     Public Shared AnswerYes As Boolean
+    ''' <summary>When set, a Save dialog is answered with this file name.</summary>
+    Public Shared SaveAs As String
     ''' <summary>Exceptions that WinForms routed to Application.ThreadException (a form's Load, say).</summary>
     Public Shared ReadOnly Errors As New List(Of Exception)
 
@@ -53,6 +55,12 @@ Public NotInheritable Class Ui
                     Exit For
                 End If
                 f.Close()
+                Exit For
+            ElseIf SaveAs IsNot Nothing AndAlso f.Modal AndAlso f.Controls.OfType(Of Button)().Any(Function(b) b.Text = "Save") Then
+                Dim name = f.Controls.OfType(Of ComboBox)().Last(Function(c) c.DropDownStyle <> ComboBoxStyle.DropDownList)
+                name.Text = SaveAs
+                SaveAs = Nothing
+                f.Controls.OfType(Of Button)().First(Function(b) b.Text = "Save").PerformClick()
                 Exit For
             ElseIf CloseModalForms AndAlso f.Modal Then
                 f.Close()
