@@ -431,5 +431,32 @@ Public Class GSTR1B2B
     Private Sub RptView_KeyDown(sender As Object, e As KeyEventArgs) Handles RptView.KeyDown
 
     End Sub
+    Private Sub BtnCsv_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+        Dim FlNm As String = Application.StartupPath & "\b2b.csv"
+        Dim Ln As String
+        Dim Icol As Integer
+        Try
+            Using Sw As New StreamWriter(FlNm)
+                Ln = ""
+                For Icol = 0 To Totcols - 1
+                    If Icol > 0 Then Ln &= ","
+                    Ln &= """" & RptView.Columns(Icol).HeaderText & """"
+                Next
+                Sw.WriteLine(Ln)
+                For Each Rw As DataGridViewRow In RptView.Rows
+                    If Rw.IsNewRow Then Continue For
+                    Ln = ""
+                    For Icol = 0 To Totcols - 1
+                        If Icol > 0 Then Ln &= ","
+                        Ln &= """" & Trim(RnullS(Rw.Cells(Icol).Value)).Replace("""", """""") & """"
+                    Next
+                    Sw.WriteLine(Ln)
+                Next
+            End Using
+            MsgBox("Saved to " & FlNm)
+        Catch ex As Exception
+            MsgBox(Err.Description)
+        End Try
+    End Sub
 End Class
 End Namespace
