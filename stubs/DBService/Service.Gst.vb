@@ -1,0 +1,77 @@
+' Stand-in for the DBService web service: the web methods of the GST returns (GSTR1 B2B, B2CS and
+' HSN summary) and of the e-invoice upload. They read the sales bills (salhead / saldet, defined with
+' the sales screens in sql/accounts.Sales.sql) with the customer accounts (acmas) and their
+' addresses (acaddress: ad_stno is the customer's GSTIN, ad_state the place of supply); the
+' e-invoice numbers the upload receives are kept in einvoice (sql/accounts.Gst.sql).
+Imports System.Globalization
+Imports Npgsql
+
+Namespace allaNia.DBService
+Partial Public Class DBService
+
+    ''' <summary>A date as the GST screens send it (yyyy-MM-dd, yyyy/MM/dd, or dd/MM/yyyy).</summary>
+    Private Function GstDate(ByVal S As String) As DateTime
+        Dim D As DateTime
+        If DateTime.TryParseExact(Trim(S), New String() {"yyyy-MM-dd", "yyyy/MM/dd", "dd/MM/yyyy", "dd-MM-yyyy", "yyyy-MM-ddTHH:mm:ss"},
+                CultureInfo.InvariantCulture, DateTimeStyles.None, D) Then Return D
+        Return DateTime.Parse(S, CultureInfo.InvariantCulture)
+    End Function
+
+    ''' <summary>
+    ''' GSTR1 B2B (GSTR1B2B): the bills from FromDt to ToDt of branch Brcod ("" every branch) to
+    ''' customers with a GSTIN, one row per bill and tax rate: cu_tin, cu_nm, sh_no, sh_dt, sh_net
+    ''' (the bill's value), sh_place, sh_revch, sh_typ, ecomgstn, sd_stper, sd_amt (taxable value),
+    ''' sd_cess; a bill's rows one after another.
+    ''' </summary>
+    Public Function fvGetRptGstR1B2B(ByVal sConnStr As String, ByVal FromDt As String, ByVal ToDt As String, ByVal Brcod As String) As DataSet
+        Return GetDataSet(sConnStr,
+            "select ad.ad_stno as cu_tin, coalesce(nullif(a.ac_nm, ''), h.sh_name) as cu_nm, h.sh_no, h.sh_dt, " &
+            "(select sum(coalesce(x.sd_amt, 0) + coalesce(x.sd_taxamt, 0) + coalesce(x.sd_cessamt, 0)) from saldet x where x.sd_shid = h.sh_id) as sh_net, " &
+            "coalesce(ad.ad_state, '') as sh_place, 'N'::citext as sh_revch, 'Regular'::citext as sh_typ, ''::citext as ecomgstn, " &
+            "coalesce(d.sd_stper, 0) as sd_stper, sum(coalesce(d.sd_amt, 0)) as sd_amt, sum(coalesce(d.sd_cessamt, 0)) as sd_cess " &
+            "from salhead h join saldet d on d.sd_shid = h.sh_id " &
+            "join acmas a on a.ac_cod = h.sh_cucod join acaddress ad on ad.ad_acid = a.ac_id " &
+            "where h.sh_dt::date between @f and @t and (@bc = '' or h.sh_brcod = @bc) and coalesce(trim(ad.ad_stno), '') <> '' " &
+            "group by h.sh_id, h.sh_no, h.sh_dt, h.sh_name, a.ac_nm, ad.ad_stno, ad.ad_state, d.sd_stper " &
+            "order by h.sh_dt, h.sh_no, h.sh_id, d.sd_stper",
+            "f", GstDate(FromDt).Date, "t", GstDate(ToDt).Date, "bc", Trim(Brcod))
+    End Function
+
+    ''' <summary>
+    ''' GSTR1 B2CS (GSTR1B2CS): the bills from FromDt to ToDt of branch BRCOD ("" every branch) to
+    ''' customers without a GSTIN, summed per place of supply and tax rate: sh_typ (OE), sh_place
+    ''' (the customer's state, or Sc, the firm's state, when it has none), sd_stper, sd_amt (taxable
+    ''' value), sd_cess, ecomgstn.
+    ''' </summary>
+    Public Function fvGetRptGstR1B2CS(ByVal sConnStr As String, ByVal FromDt As String, ByVal ToDt As String, ByVal BRCOD As String, ByVal Sc As String) As DataSet
+        Return GetDataSet(sConnStr,
+            "select 'OE'::citext as sh_typ, coalesce(nullif(trim(ad.ad_state), ''), @sc) as sh_place, coalesce(d.sd_stper, 0) as sd_stper, " &
+            "sum(coalesce(d.sd_amt, 0)) as sd_amt, sum(coalesce(d.sd_cessamt, 0)) as sd_cess, ''::citext as ecomgstn " &
+            "from salhead h join saldet d on d.sd_shid = h.sh_id " &
+            "left join acmas a on a.ac_cod = h.sh_cucod left join acaddress ad on ad.ad_acid = a.ac_id " &
+            "where h.sh_dt::date between @f and @t and (@bc = '' or h.sh_brcod = @bc) and coalesce(trim(ad.ad_stno), '') = '' " &
+            "group by 2, 3 order by 2, 3",
+            "f", GstDate(FromDt).Date, "t", GstDate(ToDt).Date, "bc", Trim(BRCOD), "sc", Trim(Sc))
+    End Function
+
+    ''' <summary>
+    ''' GSTR1 HSN summary (GSTR1HSNNEW): the sales lines from FromDt to ToDt of branch Brcod (""
+    ''' every branch) summed per HSN code and unit: hsn, des, uqc, qty, net (value with tax), txble,
+    ''' igst, cgst, sgst, cess. Opt 1 keeps only the 0% lines, 2 only the taxed ones, 0 all.
+    ''' </summary>
+    Public Function fvGetRptGstR1HSNEW(ByVal sConnStr As String, ByVal FromDt As String, ByVal ToDt As String, ByVal Brcod As String, ByVal Opt As Integer) As DataSet
+        Return GetDataSet(sConnStr,
+            "select coalesce(d.sd_hsn, '') as hsn, max(coalesce(d.sd_des, '')) as des, coalesce(d.sd_uom, d.sd_un, '') as uqc, " &
+            "sum(coalesce(d.sd_qty, 0)) as qty, " &
+            "sum(coalesce(d.sd_amt, 0) + coalesce(d.sd_taxamt, 0) + coalesce(d.sd_cessamt, 0)) as net, sum(coalesce(d.sd_amt, 0)) as txble, " &
+            "sum(coalesce(d.sd_igstamt, 0)) as igst, sum(coalesce(d.sd_cgstamt, 0)) as cgst, sum(coalesce(d.sd_sgstamt, 0)) as sgst, " &
+            "sum(coalesce(d.sd_cessamt, 0)) as cess " &
+            "from salhead h join saldet d on d.sd_shid = h.sh_id " &
+            "where h.sh_dt::date between @f and @t and (@bc = '' or h.sh_brcod = @bc) " &
+            "and (@opt = 0 or (@opt = 1 and coalesce(d.sd_stper, 0) = 0) or (@opt = 2 and coalesce(d.sd_stper, 0) <> 0)) " &
+            "group by 1, 3 order by 1, 3",
+            "f", GstDate(FromDt).Date, "t", GstDate(ToDt).Date, "bc", Trim(Brcod), "opt", Opt)
+    End Function
+
+End Class
+End Namespace
