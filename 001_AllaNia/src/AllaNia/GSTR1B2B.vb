@@ -170,16 +170,16 @@ Public Class GSTR1B2B
         Dt_Pos.Clear()
         Dt.Columns.Add(New DataColumn("GSTIN", GetType(System.String)))
         Dt.Columns.Add(New DataColumn("NAME", GetType(System.String)))
-        Dt.Columns.Add(New DataColumn("BILLNO", GetType(System.String)))
-        Dt.Columns.Add(New DataColumn("BDATE", GetType(System.String)))
+        Dt.Columns.Add(New DataColumn("billno", GetType(System.String)))
+        Dt.Columns.Add(New DataColumn("bdate", GetType(System.String)))
         Dt.Columns.Add(New DataColumn("NET", GetType(System.String)))
-        Dt.Columns.Add(New DataColumn("PLACE", GetType(System.String)))
-        Dt.Columns.Add(New DataColumn("RCM", GetType(System.String)))
-        Dt.Columns.Add(New DataColumn("TYP", GetType(System.String)))
-        Dt.Columns.Add(New DataColumn("EGSTN", GetType(System.String)))
+        Dt.Columns.Add(New DataColumn("place", GetType(System.String)))
+        Dt.Columns.Add(New DataColumn("rcm", GetType(System.String)))
+        Dt.Columns.Add(New DataColumn("typ", GetType(System.String)))
+        Dt.Columns.Add(New DataColumn("egstn", GetType(System.String)))
         Dt.Columns.Add(New DataColumn("RATE", GetType(System.String)))
-        Dt.Columns.Add(New DataColumn("TXBLE", GetType(System.String)))
-        Dt.Columns.Add(New DataColumn("CESS", GetType(System.String)))
+        Dt.Columns.Add(New DataColumn("txble", GetType(System.String)))
+        Dt.Columns.Add(New DataColumn("cess", GetType(System.String)))
         ' Must equal the number of columns added above, because the Excel export copies columns 0
         ' to Totcols-1.
         Totcols = 12
@@ -263,8 +263,6 @@ Public Class GSTR1B2B
         RptView.Columns("GSTIN").Width = 110
         RptView.Columns("GSTIN").HeaderText = "GSTIN/UIN of Recipient"
 
-        ' Column lookup by name in the grid is case-insensitive, which is why "billno" finds the
-        ' "BILLNO" column.
         RptView.Columns("billno").Width = 110
         RptView.Columns("billno").HeaderText = "Invoice Number"
 
@@ -297,9 +295,9 @@ Public Class GSTR1B2B
 
         RptView.Columns("RATE").Width = 110
         RptView.Columns("RATE").HeaderText = "Rate"
-        RptView.Columns("rate").HeaderCell.Style.Alignment = DataGridViewContentAlignment.BottomRight
-        RptView.Columns("rate").DefaultCellStyle.Alignment = DataGridViewContentAlignment.BottomRight
-        RptView.Columns("rate").DefaultCellStyle.Format = "N2"
+        RptView.Columns("RATE").HeaderCell.Style.Alignment = DataGridViewContentAlignment.BottomRight
+        RptView.Columns("RATE").DefaultCellStyle.Alignment = DataGridViewContentAlignment.BottomRight
+        RptView.Columns("RATE").DefaultCellStyle.Format = "N2"
 
         RptView.Columns("NET").Width = 110
         RptView.Columns("NET").HeaderText = "Invoice Value"

@@ -131,12 +131,12 @@ Public Class GSTR1B2CS
         rg = New DataTable
         rg.Clear()
 
-        dtrptmain.Columns.Add(New DataColumn("TYP", GetType(String)))
-        dtrptmain.Columns.Add(New DataColumn("PLACE", GetType(String)))
+        dtrptmain.Columns.Add(New DataColumn("typ", GetType(String)))
+        dtrptmain.Columns.Add(New DataColumn("place", GetType(String)))
         dtrptmain.Columns.Add(New DataColumn("RATE", GetType(String)))
-        dtrptmain.Columns.Add(New DataColumn("TXBLE", GetType(String)))
-        dtrptmain.Columns.Add(New DataColumn("CESS", GetType(String)))
-        dtrptmain.Columns.Add(New DataColumn("EGSTN", GetType(String)))
+        dtrptmain.Columns.Add(New DataColumn("txble", GetType(String)))
+        dtrptmain.Columns.Add(New DataColumn("cess", GetType(String)))
+        dtrptmain.Columns.Add(New DataColumn("egstn", GetType(String)))
         'with cess
         Totcols = 6
         Tadd = 0
@@ -179,8 +179,6 @@ Public Class GSTR1B2CS
         RptView.ColumnHeadersDefaultCellStyle.BackColor = Color.SteelBlue
         RptView.ColumnHeadersDefaultCellStyle.ForeColor = Color.White
 
-        ' DataGridView column lookup by name ignores case, so "place" finds the column added as
-        ' "PLACE".
         RptView.Columns("place").Width = 110
         RptView.Columns("place").HeaderText = "Place Of Supply"
 
@@ -195,9 +193,9 @@ Public Class GSTR1B2CS
         RptView.Columns("RATE").Width = 110
         RptView.Columns("RATE").HeaderText = "Rate"
 
-        RptView.Columns("rate").HeaderCell.Style.Alignment = DataGridViewContentAlignment.BottomRight
-        RptView.Columns("rate").DefaultCellStyle.Alignment = DataGridViewContentAlignment.BottomRight
-        RptView.Columns("rate").DefaultCellStyle.Format = "N2"
+        RptView.Columns("RATE").HeaderCell.Style.Alignment = DataGridViewContentAlignment.BottomRight
+        RptView.Columns("RATE").DefaultCellStyle.Alignment = DataGridViewContentAlignment.BottomRight
+        RptView.Columns("RATE").DefaultCellStyle.Format = "N2"
 
         RptView.Columns("txble").Width = 110
         RptView.Columns("txble").HeaderText = "Taxable Value"
