@@ -49,6 +49,11 @@ Module Program
             Using Rd As New StreamReader(Ctx.Request.InputStream, Encoding.UTF8)
                 Body = Rd.ReadToEnd()
             End Using
+            Reply = EInvoice.Answer(Ctx.Request.Url.AbsolutePath, Body)
+            If Reply IsNot Nothing Then
+                Send(Ctx, 200, "application/json; charset=utf-8", Reply)
+                Return
+            End If
             Try
                 Reply = Dispatch(Body)
             Catch ex As Exception

@@ -73,5 +73,58 @@ Partial Public Class DBService
             "f", GstDate(FromDt).Date, "t", GstDate(ToDt).Date, "bc", Trim(Brcod), "opt", Opt)
     End Function
 
+    ''' <summary>
+    ''' E-invoice upload (EINVUpload): the bills of day Dt of branch BRCOD ("" every branch) to
+    ''' customers with a GSTIN that have no invoice reference number yet, with the buyer's details
+    ''' and the bill's totals: sh_id, sh_no, sh_dt, sh_brcod, gstin, lglnm, addr1, addr2, loc, stcd,
+    ''' assval, igstval, cgstval, sgstval, cesval, totinvval.
+    ''' </summary>
+    Public Function GET_INVHEADFOREINVOICE(ByVal Cs As String, ByVal Dt As String, ByVal BRCOD As String, ByVal Wusr As String, ByVal Wpwd As String) As DataSet
+        Return GetDataSet(Cs,
+            "select h.sh_id, h.sh_no, h.sh_dt, h.sh_brcod, ad.ad_stno as gstin, a.ac_nm as lglnm, coalesce(ad.ad_ad1, '') as addr1, " &
+            "coalesce(ad.ad_ad2, '') as addr2, coalesce(a.ac_pl, '') as loc, coalesce(ad.ad_state, '') as stcd, " &
+            "sum(coalesce(d.sd_amt, 0)) as assval, sum(coalesce(d.sd_igstamt, 0)) as igstval, sum(coalesce(d.sd_cgstamt, 0)) as cgstval, " &
+            "sum(coalesce(d.sd_sgstamt, 0)) as sgstval, sum(coalesce(d.sd_cessamt, 0)) as cesval, " &
+            "sum(coalesce(d.sd_amt, 0) + coalesce(d.sd_taxamt, 0) + coalesce(d.sd_cessamt, 0)) as totinvval " &
+            "from salhead h join saldet d on d.sd_shid = h.sh_id " &
+            "join acmas a on a.ac_cod = h.sh_cucod join acaddress ad on ad.ad_acid = a.ac_id " &
+            "where h.sh_dt::date = @d and (@bc = '' or h.sh_brcod = @bc) and coalesce(trim(ad.ad_stno), '') <> '' " &
+            "and not exists (select 1 from einvoice e where e.ei_billno = h.sh_no and coalesce(e.ei_irn, '') <> '') " &
+            "group by h.sh_id, h.sh_no, h.sh_dt, h.sh_brcod, ad.ad_stno, a.ac_nm, ad.ad_ad1, ad.ad_ad2, a.ac_pl, ad.ad_state " &
+            "order by h.sh_no",
+            "d", GstDate(Dt).Date, "bc", Trim(BRCOD))
+    End Function
+
+    ''' <summary>
+    ''' E-invoice upload: the lines of bill Billno of branch BRCOD dated BDt, as the e-invoice's item
+    ''' list takes them: slno, des, hsn, qty, uom, rate, disamt, amt (taxable), stper, igst, cgst,
+    ''' sgst, cess.
+    ''' </summary>
+    Public Function GET_INVDETFOREINVOICE(ByVal Cs As String, ByVal Billno As String, ByVal BDt As String, ByVal Typ As String, ByVal BRCOD As String, ByVal Unit As Integer, ByVal Wusr As String, ByVal Wpwd As String) As DataSet
+        Return GetDataSet(Cs,
+            "select row_number() over (order by d.sd_id) as slno, coalesce(d.sd_des, '') as des, coalesce(d.sd_hsn, '') as hsn, " &
+            "coalesce(d.sd_qty, 0) as qty, coalesce(d.sd_uom, '') as uom, coalesce(d.sd_srt, 0) as rate, coalesce(d.sd_disamt, 0) as disamt, " &
+            "coalesce(d.sd_amt, 0) as amt, coalesce(d.sd_stper, 0) as stper, coalesce(d.sd_igstamt, 0) as igst, coalesce(d.sd_cgstamt, 0) as cgst, " &
+            "coalesce(d.sd_sgstamt, 0) as sgst, coalesce(d.sd_cessamt, 0) as cess " &
+            "from salhead h join saldet d on d.sd_shid = h.sh_id " &
+            "where h.sh_no = @no and h.sh_dt::date = @d and (@bc = '' or h.sh_brcod = @bc) order by d.sd_id",
+            "no", Trim(Billno), "d", GstDate(BDt).Date, "bc", Trim(BRCOD))
+    End Function
+
+    ''' <summary>
+    ''' E-invoice upload: keeps what the e-invoice service answered for bill BILLNO (its reference
+    ''' number, signed QR code and invoice, acknowledgement number and time). Answers the row's id.
+    ''' </summary>
+    Public Function UPDATEEINVOICEKSA(ByVal BILLNO As String, ByVal BILLDT As String, ByVal IRN As String, ByVal QRCODE As String, ByVal ACKNO As String, ByVal ACKDT As Date, ByVal SIGNEDINV As String, ByVal Unit As Integer, ByVal Wusr As String, ByVal Wpwd As String, ByVal Cs As String) As Double
+        Using Cn As NpgsqlConnection = Connect(Cs)
+            Return CDbl(Scalar(Cn, "insert into einvoice (ei_billno, ei_billdt, ei_unit, ei_irn, ei_qrcode, ei_ackno, ei_ackdt, ei_signedinv) " &
+                "values (@no, @dt, @unit, @irn, @qr, @ackno, @ackdt, @signed) on conflict (ei_billno, ei_unit) do update set ei_billdt = excluded.ei_billdt, " &
+                "ei_irn = excluded.ei_irn, ei_qrcode = excluded.ei_qrcode, ei_ackno = excluded.ei_ackno, ei_ackdt = excluded.ei_ackdt, " &
+                "ei_signedinv = excluded.ei_signedinv returning ei_id",
+                "no", Trim(BILLNO), "dt", GstDate(BILLDT), "unit", Unit, "irn", Trim(IRN), "qr", QRCODE, "ackno", Trim(ACKNO), "ackdt", ACKDT,
+                "signed", SIGNEDINV))
+        End Using
+    End Function
+
 End Class
 End Namespace
