@@ -90,6 +90,16 @@ Namespace My
                 Return CType(Me("TransliterateHost"), String)
             End Get
         End Property
+
+        'The host of the tax authority's e-invoice service EINVUpload posts the invoices to
+        '(here the stand-in in stubs/EInvoice, answered by the web-service stand-in's listener).
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),
+         Global.System.Configuration.DefaultSettingValueAttribute("http://127.0.0.1:8085")>
+        Public ReadOnly Property EInvoiceHost() As String
+            Get
+                Return CType(Me("EInvoiceHost"), String)
+            End Get
+        End Property
     End Class
 
     <Global.Microsoft.VisualBasic.HideModuleNameAttribute()>
