@@ -865,6 +865,31 @@ eventexitsub:
             KtFlex1.Focus()
         End If
     End Sub
+    Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        If Val(Txtqty.Text) = 0 Then
+            MsgBox("Qty not entered")
+            Txtqty.Focus()
+            Exit Sub
+        End If
+        If Len(Trim(TxtCucod.Text)) = 0 Then
+            MsgBox("Party Not Entered")
+            TxtCucod.Focus()
+            Exit Sub
+        End If
+        If Len(Trim(TxtDes.Text)) = 0 Then
+            MsgBox("Description Not Entered")
+            TxtDes.Focus()
+            Exit Sub
+        End If
+        If Len(Trim(txtBranch.Text)) = 0 Then
+            MsgBox("Branch Code Not Entered")
+            txtBranch.Focus()
+            Exit Sub
+        End If
+        SaveData()
+        Me.Close()
+    End Sub
+
     Private Sub cmdExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnExit.Click
         Me.Close()
 
