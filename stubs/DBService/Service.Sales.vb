@@ -1,5 +1,5 @@
 ' Stand-in for the DBService web service: the web methods of the sales screens (POSNEW's counters:
-' CounterOpen, CounterClose).
+' CounterOpen, CounterClose; Billing's sales bills and delivery notes and their prints).
 Imports System.Globalization
 Imports System.Xml
 Imports Npgsql
@@ -65,6 +65,233 @@ Partial Public Class DBService
     Public Function fvGetCounterSummary(ByVal sConnStr As String, ByVal USR As String, ByVal couid As Double) As DataSet
         Return GetDataSet(sConnStr, "select cd_des as D_DES, cd_qty as D_QTY, cd_amt as D_AMT from counterdet join counters on ct_id = cd_ctid " &
             "where ct_id = @id and ct_usr = @usr order by cd_sl", "id", CLng(couid), "usr", Trim(USR))
+    End Function
+
+    ''' <summary>
+    ''' Saves a bill of Billing (Ts: a serialised ClassBilling; Orddet: the lines, Table rows of
+    ''' TRD_*; Paydet: PAY_COD, PAY_QTY, PAY_RATE, PAY_AMT, PAY_CARDNO; AddlessDet: ac_cod, ac_amt,
+    ''' ac_rem, ac_acid). Billtype 0 is a sales bill (salhead/saldet, its payments in credit, its
+    ''' ledger posting as a sales voucher '02'), 2 a delivery note (dcsalhead/dcsaldet, stock held in
+    ''' st_dcqty). The stock leaves stomas (the line's TRD_STID, else the product's first row in the
+    ''' branch). The answer is the bill number, or a text starting with Error.
+    ''' </summary>
+    Public Function fsUpdateOfferBill(ByRef Ts As String, ByVal sCons As String, ByVal DT As String, ByVal Usr As String, ByVal Decpos As Integer, ByVal acpro As String, ByVal acebasepro As String, ByVal Incl As Integer, ByVal Orddet As String, ByVal Paydet As String, ByVal Offerdet As String, ByVal AddlessDet As String, ByVal wusr As String, ByVal wpwd As String) As String
+        Try
+            Dim B As New XmlData(Ts)
+            Dim Btyp As Integer = B.Int("Billtype")
+            If Btyp <> 0 AndAlso Btyp <> 2 Then Return "Error Bill type " & Btyp.ToString() & " is not saved here"
+            Dim Dc As Boolean = (Btyp = 2)
+            Dim Hd As String = If(Dc, "dcsalhead", "salhead")
+            Dim Det As String = If(Dc, "dcsaldet", "saldet")
+            Dim Brcod As String = B.Text("Brcod")
+            Dim Bdt As Date = Date.ParseExact(DT, "yyyy-MM-dd", CultureInfo.InvariantCulture)
+            Dim Odis As Double = B.Num("Odis")
+            Dim Ftyp As Integer = B.Int("Ftyp")
+            Dim Lines As List(Of XmlData) = SalesRows(Orddet)
+            If Lines.Count = 0 Then Return "Error No items"
+            Using Cn As NpgsqlConnection = Connect(sCons)
+                Using Tr As NpgsqlTransaction = Cn.BeginTransaction()
+                    Dim Br As DataTable = Fill(Cn, "select br_id, coalesce(br_prefix, '') as br_prefix, coalesce(br_billno, 0) as br_billno, coalesce(br_dcno, 0) as br_dcno " &
+                        "from brmas where br_cod = @br for update", "", New Object() {"br", Brcod}).Tables(0)
+                    If Br.Rows.Count = 0 Then Return "Error Branch " & Brcod & " not found"
+                    Dim Brid As Long = CLng(Br.Rows(0)("br_id"))
+                    Dim Seq As Double = CDbl(Br.Rows(0)(If(Dc, "br_dcno", "br_billno"))) + 1
+                    Dim Billno As String = Trim(CStr(Br.Rows(0)("br_prefix"))) & Seq.ToString(CultureInfo.InvariantCulture)
+                    Run(Cn, "update brmas set " & If(Dc, "br_dcno", "br_billno") & " = @seq where br_id = @id", "seq", Seq, "id", Brid)
+                    Dim Salid As Long = CLng(Scalar(Cn, "insert into " & Hd & " (sh_no, sh_brcod, sh_brid, sh_dt, sh_tc, sh_typ, sh_cucod, sh_cuid, sh_name, sh_mobile, sh_rc, sh_usr, " &
+                        "sh_amt, sh_disamt, sh_disper, sh_offerdis, sh_tax, sh_cess, sh_cess2, sh_coi, sh_add, sh_cashrcvd, sh_baltopay, sh_cramt, sh_sramt, sh_srno, sh_ratetyp, " &
+                        "sh_ordno, sh_orddt, sh_ohid, sh_ship1, sh_ship2, sh_ship3, sh_ship4, sh_rem) values (@no, @br, @brid, @dt, @tc, @typ, @cucod, @cuid, @name, @mobile, @rc, @usr, " &
+                        "@amt, @disamt, @disper, @offerdis, @tax, @cess, @cess2, @coi, @add, @cash, @bal, @cramt, @sramt, @srno, @ratetyp, @ordno, @orddt, @ohid, @s1, @s2, @s3, @s4, @rem) returning sh_id",
+                        "no", Billno, "br", Brcod, "brid", Brid, "dt", Bdt, "tc", If(Dc, "51", "50"), "typ", Btyp, "cucod", B.Text("Crcode"), "cuid", CLng(B.Num("Cuid")),
+                        "name", B.Text("Cuname"), "mobile", B.Text("MobileNo"), "rc", B.Text("Rc"), "usr", Usr, "amt", B.Num("Tot"), "disamt", B.Num("Tdisamt"), "disper", Odis,
+                        "offerdis", B.Num("Offerdis"), "tax", B.Num("Taxamt"), "cess", B.Num("Cess"), "cess2", B.Num("Cess2"), "coi", B.Num("Coiamt"), "add", B.Num("Addless"),
+                        "cash", B.Num("CashPaid"), "bal", B.Num("Balancetopay"), "cramt", B.Num("Cramt"), "sramt", B.Num("Sramt"), "srno", B.Text("Srno"), "ratetyp", B.Int("RateType"),
+                        "ordno", B.Text("Orderno"), "orddt", SalesDate(B.Text("Orderdate")), "ohid", CLng(B.Num("Ohid")), "s1", B.Text("Ship1"), "s2", B.Text("Ship2"), "s3", B.Text("Ship3"),
+                        "s4", B.Text("Ship4"), "rem", B.Text("Remark")))
+                    Dim Sl As Integer = 0
+                    ' The sales value of each line goes to its product's sales account.
+                    Dim Post As New Dictionary(Of String, Double)(StringComparer.OrdinalIgnoreCase)
+                    For Each L As XmlData In Lines
+                        Dim Pm As DataTable = Fill(Cn, "select pm_id, pm_cod, pm_nm, coalesce(pm_un, 1) as pm_un, pm_uom, pm_srt, pm_crt, pm_wrt, pm_nrt, pm_hsn, coalesce(pm_saaccod, '') as pm_saaccod " &
+                            "from promas where pm_cod = @pc", "", New Object() {"pc", L.Text("TRD_PC")}).Tables(0)
+                        If Pm.Rows.Count = 0 Then Return "Error Product " & L.Text("TRD_PC") & " not found"
+                        Dim P As DataRow = Pm.Rows(0)
+                        Dim Pmun As Double = If(CDbl(P("pm_un")) = 0, 1, CDbl(P("pm_un")))
+                        Dim Bun As Double = If(L.Num("TRD_BUN") = 0, 1, L.Num("TRD_BUN"))
+                        Dim Qty As Double = L.Num("TRD_QTY") * Bun
+                        Dim Frq As Double = L.Num("TRD_FRQ") * Bun
+                        If Qty + Frq = 0 Then Continue For
+                        Dim Tax As Double = L.Num("TRD_TAX")
+                        Dim Srate As Double = L.Num("TRD_SRT") / Bun * Pmun
+                        If Not Dc AndAlso Incl = 1 Then Srate = Math.Round(Srate / (100 + Tax) * 100, 2)
+                        Dim Totval As Double = Math.Round(Srate * Qty / Pmun, Decpos)
+                        Dim Idis As Double = Math.Round(Totval * (L.Num("TRD_DIS") + Odis) / 100, Decpos)
+                        Dim Itax As Double = Math.Round((Totval - Idis) * Tax / 100, Decpos)
+                        Dim Cess As Double = Math.Round((Totval - Idis) * L.Num("TRD_CESS") / 100, Decpos)
+                        Dim Cess2 As Double = Math.Round(L.Num("TRD_CESS2") * Qty, Decpos)
+                        Dim Sgst As Double = Math.Round(Itax / 2, Decpos)
+                        Dim Cgst As Double = Math.Round(Itax / 2, Decpos)
+                        Itax = Sgst + Cgst
+                        Dim Igst As Double = 0
+                        If Ftyp = 2 Then Itax = 0 : Cess = 0 : Cess2 = 0 : Sgst = 0 : Cgst = 0
+                        If Ftyp <> 0 Then Sgst = 0 : Cgst = 0 : Igst = Itax
+                        Dim Stid As Long = CLng(L.Num("TRD_STID"))
+                        If Stid = 0 Then
+                            Dim V As Object = Scalar(Cn, "select st_id from stomas where st_cod = @pc and st_brcod = @br order by (coalesce(st_qty, 0) > 0) desc, st_id limit 1",
+                                "pc", P("pm_cod"), "br", Brcod)
+                            If V IsNot Nothing Then Stid = CLng(V)
+                        End If
+                        Dim Lcost As Double = L.Num("TRD_NRT")
+                        If Stid <> 0 Then
+                            If Dc Then
+                                Run(Cn, "update stomas set st_qty = coalesce(st_qty, 0) - @q, st_dcqty = coalesce(st_dcqty, 0) + @q where st_id = @id", "q", Qty + Frq, "id", Stid)
+                            Else
+                                Run(Cn, "update stomas set st_qty = coalesce(st_qty, 0) - @q where st_id = @id", "q", Qty + Frq, "id", Stid)
+                            End If
+                            If Lcost = 0 Then Lcost = CDbl(If(Scalar(Cn, "select coalesce(st_nrt, 0) from stomas where st_id = @id", "id", Stid), 0.0))
+                        End If
+                        Sl += 1
+                        Run(Cn, "insert into " & Det & " (sd_shid, sd_brcod, sd_brid, sd_tc, sd_no, sd_dt, sd_slno, sd_pc, sd_pmid, sd_pn, sd_des, sd_typ, sd_stid, sd_qty, sd_frq, sd_un, sd_bun, sd_uom, " &
+                            "sd_srt, sd_mrp, sd_crt, sd_wrt, sd_retrate, sd_lcost, sd_amt, sd_disper, sd_disamt, sd_odis, sd_stper, sd_taxamt, sd_sgstamt, sd_cgstamt, sd_igstamt, sd_cess, sd_cess2, " &
+                            "sd_cessamt, sd_cessamt2, sd_hsn, sd_dcsdid, sd_jobid) values (@shid, @br, @brid, @tc, @no, @dt, @sl, @pc, @pmid, @pn, @des, @typ, @stid, @qty, @frq, @un, @bun, @uom, " &
+                            "@srt, @mrp, @crt, @wrt, @ret, @lcost, @amt, @disper, @disamt, @odis, @stper, @tax, @sgst, @cgst, @igst, @cess, @cess2, @cessamt, @cessamt2, @hsn, @dcsdid, @jobid)",
+                            "shid", Salid, "br", Brcod, "brid", Brid, "tc", If(Dc, "51", "50"), "no", Billno, "dt", Bdt, "sl", Sl, "pc", P("pm_cod"), "pmid", CLng(P("pm_id")),
+                            "pn", If(L.Text("TRD_NM") = "", P("pm_nm"), L.Text("TRD_NM")), "des", L.Text("TRD_DES"), "typ", Btyp, "stid", Stid, "qty", Qty, "frq", Frq, "un", Pmun, "bun", Bun,
+                            "uom", If(L.Text("TRD_UOM") = "", P("pm_uom"), L.Text("TRD_UOM")), "srt", Srate, "mrp", L.Num("TRD_MRP"), "crt", P("pm_crt"), "wrt", P("pm_wrt"), "ret", P("pm_srt"),
+                            "lcost", Lcost, "amt", Totval, "disper", L.Num("TRD_DIS"), "disamt", Idis, "odis", Odis, "stper", Tax, "tax", Itax, "sgst", Sgst, "cgst", Cgst, "igst", Igst,
+                            "cess", L.Num("TRD_CESS"), "cess2", L.Num("TRD_CESS2"), "cessamt", Cess, "cessamt2", Cess2, "hsn", P("pm_hsn"), "dcsdid", CLng(L.Num("TRD_SDID")), "jobid", CLng(L.Num("TRD_JOBID")))
+                        Dim Acc As String = CStr(P("pm_saaccod"))
+                        If Not Post.ContainsKey(Acc) Then Post(Acc) = 0
+                        Post(Acc) += Totval - Idis + Itax
+                    Next
+                    ' Delivery notes in the bill are invoiced now.
+                    For Each L As XmlData In Lines
+                        If Not Dc AndAlso L.Num("TRD_SHID") <> 0 Then
+                            Run(Cn, "update dcsalhead set sh_conflg = 1 where sh_id = @id", "id", CLng(L.Num("TRD_SHID")))
+                            Run(Cn, "update dcsaldet set sd_conflg = 1 where sd_shid = @id", "id", CLng(L.Num("TRD_SHID")))
+                            Run(Cn, "update stomas set st_dcqty = coalesce(st_dcqty, 0) - d.q from (select sd_stid, sum(coalesce(sd_qty, 0) + coalesce(sd_frq, 0)) as q from dcsaldet " &
+                                "where sd_shid = @id group by sd_stid) d where stomas.st_id = d.sd_stid", "id", CLng(L.Num("TRD_SHID")))
+                        End If
+                    Next
+                    If Not Dc Then SalesPost(Cn, B, Salid, Billno, Brcod, Brid, Bdt, Usr, Paydet, AddlessDet, Post)
+                    Tr.Commit()
+                    Return Billno
+                End Using
+            End Using
+        Catch ex As Exception
+            Console.Error.WriteLine("fsUpdateOfferBill: " & ex.Message)
+            Return "Error " & ex.Message
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' A sales bill's payments (credit: each pay row with a code, and the cash, net less the pay
+    ''' rows, return and redemption, on sysc's cash account), add/less entries, and its sales voucher
+    ''' '02': the sales accounts, add/less accounts, CESS, CESS2, OFFERDIS and COI credited, the
+    ''' payment accounts debited; COI takes up what is left between the two sides.
+    ''' </summary>
+    Private Sub SalesPost(ByVal Cn As NpgsqlConnection, ByVal B As XmlData, ByVal Salid As Long, ByVal Billno As String, ByVal Brcod As String, ByVal Brid As Long,
+            ByVal Bdt As Date, ByVal Usr As String, ByVal Paydet As String, ByVal AddlessDet As String, ByVal Post As Dictionary(Of String, Double))
+        Dim Tpay As Double = 0
+        For Each R As XmlData In SalesRows(Paydet)
+            If R.Text("PAY_COD") = "" OrElse R.Num("PAY_AMT") = 0 Then Continue For
+            Run(Cn, "insert into credit (cr_no, cr_typ, cr_dt, cr_amt, cr_cod, cr_rc, cr_qty, cr_rate, cr_shid, cr_cardno, cr_brcod) values (@no, 0, @dt, @amt, @cod, @usr, @qty, @rate, @shid, @card, @br)",
+                "no", Billno, "dt", Bdt, "amt", R.Num("PAY_AMT"), "cod", R.Text("PAY_COD"), "usr", Usr, "qty", R.Num("PAY_QTY"), "rate", R.Num("PAY_RATE"), "shid", Salid, "card", R.Text("PAY_CARDNO"), "br", Brcod)
+            Tpay += R.Num("PAY_AMT")
+        Next
+        If B.Num("CashPaid") <> 0 Then
+            Dim Cash As Double = B.Num("Netamt") - Tpay - B.Num("Sramt") - B.Num("Redeemed")
+            Run(Cn, "insert into credit (cr_no, cr_typ, cr_dt, cr_amt, cr_cod, cr_rc, cr_qty, cr_rate, cr_shid, cr_brcod) select @no, 0, @dt, @amt, sy_ca, @usr, 1, @amt, @shid, @br from sysc limit 1",
+                "no", Billno, "dt", Bdt, "amt", Cash, "usr", Usr, "shid", Salid, "br", Brcod)
+        End If
+        If B.Num("Redeemed") <> 0 Then
+            Run(Cn, "insert into credit (cr_no, cr_typ, cr_dt, cr_amt, cr_cod, cr_rc, cr_qty, cr_rate, cr_shid, cr_brcod) values (@no, 0, @dt, @amt, 'RDIS', @usr, 1, 1, @shid, @br)",
+                "no", Billno, "dt", Bdt, "amt", B.Num("Redeemed"), "usr", Usr, "shid", Salid, "br", Brcod)
+        End If
+        Dim Credits As New List(Of KeyValuePair(Of String, Double))
+        For Each Kv As KeyValuePair(Of String, Double) In Post
+            Credits.Add(Kv)
+        Next
+        For Each R As XmlData In SalesRows(AddlessDet)
+            If R.Num("ac_amt") = 0 Then Continue For
+            Run(Cn, "insert into saladdless (sa_shid, sa_accod, sa_amt, sa_rem, sa_acid) values (@shid, @cod, @amt, @rem, @acid)",
+                "shid", Salid, "cod", R.Text("ac_cod"), "amt", R.Num("ac_amt"), "rem", R.Text("ac_rem"), "acid", CLng(R.Num("ac_acid")))
+            Credits.Add(New KeyValuePair(Of String, Double)(R.Text("ac_cod"), R.Num("ac_amt")))
+        Next
+        If B.Num("Cess") <> 0 Then Credits.Add(New KeyValuePair(Of String, Double)("CESS", B.Num("Cess")))
+        If B.Num("Cess2") <> 0 Then Credits.Add(New KeyValuePair(Of String, Double)("CESS2", B.Num("Cess2")))
+        If B.Num("Offerdis") <> 0 Then Credits.Add(New KeyValuePair(Of String, Double)("OFFERDIS", -B.Num("Offerdis")))
+        Dim Debits As DataTable = Fill(Cn, "select cr_cod, sum(cr_amt) as amt from credit where cr_shid = @shid and cr_brcod = @br group by cr_cod order by min(cr_id)", "",
+            New Object() {"shid", Salid, "br", Brcod}).Tables(0)
+        Dim Crcode As String = B.Text("Crcode")
+        If Debits.Rows.Count > 0 Then Crcode = CStr(Debits.Rows(0)("cr_cod"))
+        Dim Vn As Double = CDbl(Scalar(Cn, "select coalesce(max(le_vn), 0) + 1 from ledger where le_vtyp = '02'"))
+        Dim Sn As Integer = 0
+        Dim Tcr As Double = 0
+        Dim Opc As String = ""
+        Dim Narr As String = If(B.Text("Orderno") <> "", B.Text("Orderno"), B.Text("Remark"))
+        For Each Kv As KeyValuePair(Of String, Double) In Credits
+            Sn += 1
+            If Sn = 1 Then Opc = Kv.Key
+            AddLedger(Cn, "02", Vn, Sn, Bdt, Kv.Key, SalesAcid(Cn, Kv.Key), "2", Kv.Value, Billno, "", Bdt, Nothing, "", Nothing, "", "", Nothing, Brcod, Brid, "", Crcode, SalesAcid(Cn, Crcode))
+            Tcr += Kv.Value
+        Next
+        Tcr += B.Num("Coiamt")
+        Dim Tdr As Double = 0
+        For Each R As DataRow In Debits.Rows
+            Sn += 1
+            AddLedger(Cn, "02", Vn, Sn, Bdt, CStr(R("cr_cod")), SalesAcid(Cn, CStr(R("cr_cod"))), "1", CDbl(R("amt")), Billno, Narr, Bdt, Nothing, "", Nothing, "", "", Nothing, Brcod, Brid, B.Text("Rc"), Opc, SalesAcid(Cn, Opc))
+            Tdr += CDbl(R("amt"))
+        Next
+        Dim Coi As Double = B.Num("Coiamt") - (Tcr - Tdr)
+        If Math.Abs(Coi) > 0.0000001 Then
+            Sn += 1
+            AddLedger(Cn, "02", Vn, Sn, Bdt, "COI", SalesAcid(Cn, "COI"), "2", Coi, Billno, "", Bdt, Nothing, "", Nothing, "", "", Nothing, Brcod, Brid, "", Crcode, SalesAcid(Cn, Crcode))
+        End If
+    End Sub
+
+    Private Function SalesAcid(ByVal Cn As NpgsqlConnection, ByVal Cod As String) As Object
+        If Trim(Cod) = "" Then Return Nothing
+        Return Scalar(Cn, "select ac_id from acmas where ac_cod = @cod", "cod", Trim(Cod))
+    End Function
+
+    ''' <summary>The rows (DataTable.WriteXml: Table elements) of a grid sent as XML; none for "".</summary>
+    Private Shared Function SalesRows(ByVal Xml As String) As List(Of XmlData)
+        Dim Rows As New List(Of XmlData)
+        If Trim(Xml) = "" Then Return Rows
+        Dim Doc As New XmlDocument
+        Doc.LoadXml(Xml)
+        For Each N As XmlNode In Doc.DocumentElement.ChildNodes
+            If TypeOf N Is XmlElement AndAlso N.NamespaceURI <> "http://www.w3.org/2001/XMLSchema" AndAlso N.HasChildNodes Then Rows.Add(New XmlData(N.OuterXml))
+        Next
+        Return Rows
+    End Function
+
+    Private Shared Function SalesDate(ByVal S As String) As Object
+        Dim D As Date
+        If Date.TryParse(S, CultureInfo.InvariantCulture, DateTimeStyles.None, D) Then Return D
+        Return Nothing
+    End Function
+
+    ''' <summary>A saved bill's lines with its head, for its print (Billing's View_Bill).</summary>
+    Public Function fvRptbill(ByVal sConnStr As String, ByVal Billno As String, ByVal Brcod As String, ByVal Typ As Integer, ByVal wusr As String, ByVal wpwd As String) As DataSet
+        Return GetDataSet(sConnStr, "select h.sh_no, h.sh_dt, h.sh_cucod, h.sh_name, h.sh_rc, h.sh_amt, h.sh_disamt, h.sh_tax, h.sh_cess, h.sh_coi, " &
+            "h.sh_amt - coalesce(h.sh_disamt, 0) + coalesce(h.sh_tax, 0) + coalesce(h.sh_cess, 0) + coalesce(h.sh_coi, 0) as sh_net, " &
+            "d.sd_slno, d.sd_pc, d.sd_pn, d.sd_qty / coalesce(nullif(d.sd_bun, 0), 1) as sd_qty, d.sd_srt, d.sd_amt, d.sd_disamt, d.sd_stper, d.sd_taxamt, d.sd_hsn " &
+            "from salhead h join saldet d on d.sd_shid = h.sh_id where h.sh_no = @no and h.sh_brcod = @br order by d.sd_slno", "no", Trim(Billno), "br", Trim(Brcod))
+    End Function
+
+    ''' <summary>A saved delivery note's lines with its head, for its print (Billing's View_DCBill).</summary>
+    Public Function fvRptDCbill(ByVal sConnStr As String, ByVal Billno As String, ByVal Brcod As String, ByVal Typ As Integer, ByVal wusr As String, ByVal wpwd As String) As DataSet
+        Return GetDataSet(sConnStr, "select h.sh_no, h.sh_dt, h.sh_cucod, h.sh_name, h.sh_rc, h.sh_amt, " &
+            "d.sd_slno, d.sd_pc, d.sd_pn, d.sd_qty / coalesce(nullif(d.sd_bun, 0), 1) as sd_qty, d.sd_srt, d.sd_amt " &
+            "from dcsalhead h join dcsaldet d on d.sd_shid = h.sh_id where h.sh_no = @no and h.sh_brcod = @br order by d.sd_slno", "no", Trim(Billno), "br", Trim(Brcod))
+    End Function
+
+    ''' <summary>A saved bill's add/less entries (the ADDLESS part of its print).</summary>
+    Public Function fvRptbillADDLESS(ByVal sConnStr As String, ByVal Billno As String, ByVal Brcod As String, ByVal Typ As Integer, ByVal wusr As String, ByVal wpwd As String) As DataSet
+        Return GetDataSet(sConnStr, "select a.sa_accod, m.ac_nm, a.sa_amt, a.sa_rem from saladdless a join salhead h on h.sh_id = a.sa_shid " &
+            "left join acmas m on m.ac_cod = a.sa_accod where h.sh_no = @no and h.sh_brcod = @br", "no", Trim(Billno), "br", Trim(Brcod))
     End Function
 
     Private Shared Function SalesTxt(ByVal Row As XmlNode, ByVal Name As String) As String
