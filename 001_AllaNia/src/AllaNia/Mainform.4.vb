@@ -817,5 +817,17 @@ Partial Public Class Mainform
 
 
 
+
+
+
+
+
+
+
+
+
+
+
+
 End Class
 End Namespace

@@ -539,5 +539,15 @@ Partial Public Class Mainform
 
 
 
+
+
+
+
+
+
+
+
+
+
 End Class
 End Namespace
