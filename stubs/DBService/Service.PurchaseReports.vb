@@ -179,6 +179,30 @@ Partial Public Class DBService
             "order by h.bi_dt, h.bi_brcod, h.bi_vno, d.bi_sno",
             "f", StmDate(Dtf), "t", StmDate(Dtto).AddDays(1), "store", store, "bc", UCase(Trim(Brcod)), "opt", Opt)
     End Function
+    ''' <summary>
+    ''' The non-moving items: the products in stock in branch Brcod ("" every branch) whose last issue
+    ''' (PM_LID or their last sale in saldet) is before FromDt or never was, of company (Opt C), group
+    ''' (G), sub group (T) or supplier (S) Grcod ("" every one); with the last receipt (PM_LRD or the
+    ''' latest batch date), the stock in packs and its value at the purchase rate.
+    ''' </summary>
+    Public Function fvRPTNonMov(ByVal sConnStr As String, ByVal FromDt As String, ByRef Brcod As String, ByVal Grcod As String, ByVal Opt As String) As DataSet
+        Dim L() As String
+        If UCase(Trim(Opt)) = "S" Then
+            L = New String() {"acmas", "ac_cod", "ac_nm", "pm_sup"}
+        Else
+            L = StockListOf(Opt)
+        End If
+        Return GetDataSet(sConnStr, "select * from (select p.pm_cod as ""PM_COD"", p.pm_nm as ""PM_NM"", " &
+            "coalesce(p.pm_lrd, max(s.st_dt)) as ""PM_LRD"", " &
+            "greatest(p.pm_lid, (select max(d.sd_dt) from saldet d where d.sd_pc = p.pm_cod and (@bc = '' or d.sd_brcod = @bc))) as ""PM_LID"", " &
+            "sum(s.st_qty) / coalesce(nullif(p.pm_un, 0), 1) as st_qty, sum(s.st_qty * coalesce(s.st_prt, 0)) / coalesce(nullif(p.pm_un, 0), 1) as st_val, " &
+            "coalesce(min(g." & L(2) & "), p." & L(3) & ") as cm_nm " &
+            "from promas p join stomas s on s.st_cod = p.pm_cod left join " & L(0) & " g on g." & L(1) & " = p." & L(3) & " " &
+            "where (@bc = '' or s.st_brcod = @bc) and (@code = '' or p." & L(3) & " = @code) " &
+            "group by p.pm_id, p.pm_cod, p.pm_nm, p.pm_un, p.pm_lrd, p.pm_lid, p." & L(3) & ") x " &
+            "where x.""PM_LID"" is null or x.""PM_LID"" < @f order by x.cm_nm, x.""PM_NM""",
+            "bc", UCase(Trim(Brcod)), "code", Trim(Grcod), "f", StmDate(FromDt))
+    End Function
 #End Region
 
 End Class

@@ -126,9 +126,9 @@ Public Class Nonmov
             .Item("s_nm").DisplayIndex = 2
             .Item("s_nm").ReadOnly = True
             .Item("s_lrd").HeaderText = "L.R.D"
-            .Item("s_LRD").DisplayIndex = 3
+            .Item("s_lrd").DisplayIndex = 3
             .Item("s_lid").HeaderText = "L.I.D"
-            .Item("s_LID").DisplayIndex = 4
+            .Item("s_lid").DisplayIndex = 4
             .Item("s_qty").Width = 100
             .Item("s_qty").HeaderText = "Stock Qty"
             .Item("s_qty").DisplayIndex = 5
