@@ -203,6 +203,66 @@ Partial Public Class DBService
             "where x.""PM_LID"" is null or x.""PM_LID"" < @f order by x.cm_nm, x.""PM_NM""",
             "bc", UCase(Trim(Brcod)), "code", Trim(Grcod), "f", StmDate(FromDt))
     End Function
+    ' A stock report's movements in branch @bc ("" every branch), in loose units, each with its date:
+    ' the sales and delivery note lines that took stock from a batch (saldet, dcsaldet of
+    ' sql/accounts.Sales.sql; issues, with their value at the selling rate) and the posted stock
+    ' adjustments (adjhead, adjdet of sql/accounts.Purchase.sql; other receipts and other issues).
+    Private Const StockMoves As String = "mv as (" &
+        "select sd_pc as cod, sd_dt as dt, sd_no::text as vno, 'Sales' as typ, 0::float8 as rct, 0::float8 as othrct, " &
+        "coalesce(sd_qty, 0) + coalesce(sd_frq, 0) as iss, 0::float8 as othiss, coalesce(sd_qty, 0) * coalesce(sd_srt, 0) as issval " &
+        "from saldet where coalesce(sd_stid, 0) <> 0 and (@bc = '' or sd_brcod = @bc) " &
+        "union all select sd_pc, sd_dt, sd_no::text, 'Delivery Note', 0, 0, coalesce(sd_qty, 0) + coalesce(sd_frq, 0), 0, coalesce(sd_qty, 0) * coalesce(sd_srt, 0) " &
+        "from dcsaldet where coalesce(sd_stid, 0) <> 0 and (@bc = '' or sd_brcod = @bc) " &
+        "union all select d.ad_cod, h.ah_dt, h.ah_billno::text, 'Stock Adjustment', 0, " &
+        "greatest((d.ad_aqty - d.ad_mqty) * coalesce(nullif(p.pm_un, 0), 1) + d.ad_alqty - d.ad_mlqty, 0), 0, " &
+        "greatest(-((d.ad_aqty - d.ad_mqty) * coalesce(nullif(p.pm_un, 0), 1) + d.ad_alqty - d.ad_mlqty), 0), 0 " &
+        "from adjhead h join adjdet d on d.ad_vn = h.ah_vn left join promas p on p.pm_cod = d.ad_cod " &
+        "where h.ah_flg = 'Y' and (@bc = '' or h.ah_brcod = @bc))"
+
+    ''' <summary>
+    ''' The stock statement: per product of the ticked companies, groups or sub groups, in branch Brcod,
+    ''' its stock at the end of Dt (opening), its receipts, other receipts, issues and other issues
+    ''' from dtf to dtt and its stock at the end of dtt (closing), in loose units, valued at the
+    ''' product's purchase rate (issues at the selling rate). A day's stock is the batches' stock now
+    ''' (stomas) less the movements after it.
+    ''' </summary>
+    Public Function fvGetStockstatement(ByVal Scon As String, ByVal Dt As String, ByVal dtf As String, ByVal dtt As String, ByVal Opt As String, ByVal List As String, ByVal Brcod As String, ByVal wusr As String, ByVal wpwd As String) As DataSet
+        Dim L() As String = StockListOf(Opt)
+        Return GetDataSet(StockCon(Scon), "with " & StockMoves & ", " &
+            "st as (select st_cod, sum(coalesce(st_qty, 0)) as qty from stomas where (@bc = '' or st_brcod = @bc) group by st_cod), " &
+            "m as (select cod, sum(case when dt >= @o then rct + othrct - iss - othiss else 0 end) as aftop, " &
+            "sum(case when dt >= @c then rct + othrct - iss - othiss else 0 end) as aftcl, " &
+            "sum(case when dt >= @o and dt < @c then rct else 0 end) as rct, sum(case when dt >= @o and dt < @c then othrct else 0 end) as othrct, " &
+            "sum(case when dt >= @o and dt < @c then iss else 0 end) as iss, sum(case when dt >= @o and dt < @c then othiss else 0 end) as othiss, " &
+            "sum(case when dt >= @o and dt < @c then issval else 0 end) as issval from mv group by cod), " &
+            "x as (select coalesce(g." & L(2) & ", p." & L(3) & ") as ""NAME"", p.pm_cod as code, p.pm_cod as ""PM_COD"", p.pm_barcode as ""PM_BARCODE"", " &
+            "p.pm_hsn as ""PM_HSN"", p.pm_nm, coalesce(nullif(p.pm_un, 0), 1) as pm_un, p.pm_rck, coalesce(p.pm_prt, 0) as prt, " &
+            "coalesce(st.qty, 0) - coalesce(m.aftop, 0) as opqty, coalesce(m.rct, 0) as rctqty, 0::float8 as rctfqty, coalesce(m.othrct, 0) as othrctqty, " &
+            "coalesce(m.iss, 0) as issqty, coalesce(m.othiss, 0) as othissqty, coalesce(st.qty, 0) - coalesce(m.aftcl, 0) as clqty, coalesce(m.issval, 0) as issval " &
+            "from promas p left join st on st.st_cod = p.pm_cod left join m on m.cod = p.pm_cod left join " & L(0) & " g on g." & L(1) & " = p." & L(3) & " " &
+            "where upper(p." & L(3) & "::text) = any(@codes) and (st.st_cod is not null or m.cod is not null)) " &
+            "select ""NAME"", code, ""PM_COD"", ""PM_BARCODE"", ""PM_HSN"", pm_nm, pm_un, pm_rck, opqty, rctqty, rctfqty, othrctqty, issqty, othissqty, clqty, " &
+            "opqty / pm_un * prt as opprtval, rctqty / pm_un * prt as rctprtval, othrctqty / pm_un * prt as othrctprtval, issval as ""issSrtval"", " &
+            "othissqty / pm_un * prt as othissprtval, clqty / pm_un * prt as clprtval from x order by ""NAME"", pm_nm",
+            "bc", UCase(Trim(Brcod)), "codes", StockListCodes(List), "o", StmDate(Dt).AddDays(1), "c", StmDate(dtt).AddDays(1))
+    End Function
+    ''' <summary>
+    ''' The stock ledger of product Code in branch Brcod: its opening stock at the end of Dt, then each
+    ''' movement from dtf to dtt in date order with the receipts, issues and running balance, in packs
+    ''' (id, Product, Date, Particulars, VouNo, Receipts, Issues, Balance).
+    ''' </summary>
+    Public Function fvGetStockLEDGER(ByVal Scon As String, ByVal Dt As String, ByVal dtf As String, ByVal dtt As String, ByVal Code As String, ByVal Brcod As String, ByVal wusr As String, ByVal wpwd As String) As DataSet
+        Return GetDataSet(StockCon(Scon), "with " & StockMoves & ", " &
+            "p as (select pm_cod, pm_nm, coalesce(nullif(pm_un, 0), 1) as un from promas where pm_cod = @code), " &
+            "op as (select coalesce((select sum(coalesce(st_qty, 0)) from stomas where st_cod = @code and (@bc = '' or st_brcod = @bc)), 0) - " &
+            "coalesce((select sum(rct + othrct - iss - othiss) from mv where cod = @code and dt >= @o), 0) as qty), " &
+            "l as (select 0 as id, @o - interval '1 day' as dt, 'Opening Stock' as typ, '' as vno, case when op.qty > 0 then op.qty else 0 end as rct, " &
+            "case when op.qty < 0 then -op.qty else 0 end as iss from op " &
+            "union all select row_number() over (order by dt, vno), dt, typ, vno, rct + othrct, iss + othiss from mv where cod = @code and dt >= @o and dt < @c) " &
+            "select l.id, p.pm_nm as ""Product"", l.dt as ""Date"", l.typ as ""Particulars"", l.vno as ""VouNo"", l.rct / p.un as ""Receipts"", l.iss / p.un as ""Issues"", " &
+            "sum(l.rct - l.iss) over (order by l.id) / p.un as ""Balance"" from l cross join p order by l.id",
+            "code", Trim(Code), "bc", UCase(Trim(Brcod)), "o", StmDate(Dt).AddDays(1), "c", StmDate(dtt).AddDays(1))
+    End Function
 #End Region
 
 End Class
