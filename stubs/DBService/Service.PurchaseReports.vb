@@ -263,6 +263,29 @@ Partial Public Class DBService
             "sum(l.rct - l.iss) over (order by l.id) / p.un as ""Balance"" from l cross join p order by l.id",
             "code", Trim(Code), "bc", UCase(Trim(Brcod)), "o", StmDate(Dt).AddDays(1), "c", StmDate(dtt).AddDays(1))
     End Function
+    ''' <summary>
+    ''' The stock movement: per product of company (Opt C), group (G) or sub group (T) Code ("" every
+    ''' product) in branch Brcod, its stock at the end of Dt, its receipts and issues from dtf to dtt
+    ''' (other receipts and issues included), its stock at the end of dtt and the share of the stock
+    ''' on hand that moved (issues / (opening + receipts) %), the fastest moving first.
+    ''' </summary>
+    Public Function fvGetStockMovement(ByVal Scon As String, ByVal Dt As String, ByVal dtf As String, ByVal dtt As String, ByVal Opt As String, ByVal Code As String, ByVal Brcod As String, ByVal wusr As String, ByVal wpwd As String) As DataSet
+        Dim L() As String = StockListOf(Opt)
+        Return GetDataSet(StockCon(Scon), "with " & StockMoves & ", " &
+            "st as (select st_cod, sum(coalesce(st_qty, 0)) as qty from stomas where (@bc = '' or st_brcod = @bc) group by st_cod), " &
+            "m as (select cod, sum(case when dt >= @o then rct + othrct - iss - othiss else 0 end) as aftop, " &
+            "sum(case when dt >= @c then rct + othrct - iss - othiss else 0 end) as aftcl, " &
+            "sum(case when dt >= @o and dt < @c then rct + othrct else 0 end) as rct, sum(case when dt >= @o and dt < @c then iss + othiss else 0 end) as iss " &
+            "from mv group by cod), " &
+            "x as (select p.pm_cod, p.pm_nm, coalesce(nullif(p.pm_un, 0), 1) as un, coalesce(st.qty, 0) - coalesce(m.aftop, 0) as opqty, " &
+            "coalesce(m.rct, 0) as rctqty, coalesce(m.iss, 0) as issqty, coalesce(st.qty, 0) - coalesce(m.aftcl, 0) as clqty " &
+            "from promas p left join st on st.st_cod = p.pm_cod left join m on m.cod = p.pm_cod " &
+            "where (@code = '' or p." & L(3) & " = @code) and (st.st_cod is not null or m.cod is not null)) " &
+            "select pm_cod, pm_nm, opqty / un as opqty, rctqty / un as rctqty, issqty / un as issqty, clqty / un as clqty, " &
+            "case when opqty + rctqty > 0 then round((issqty * 100 / (opqty + rctqty))::numeric, 2)::float8 else 0 end as movper " &
+            "from x order by movper desc, pm_nm",
+            "bc", UCase(Trim(Brcod)), "code", Trim(Code), "o", StmDate(Dt).AddDays(1), "c", StmDate(dtt).AddDays(1))
+    End Function
 #End Region
 
 End Class
