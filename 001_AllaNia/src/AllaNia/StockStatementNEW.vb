@@ -46,16 +46,17 @@ Public Class StockStatementNEW
             Opt = "T"
         End If
         Csrdatafn.GetList(Opt, ListDt)
+        ' Sel is added with a default of True, so every listed entry starts ticked, and before
+        ' binding, so that the grid shows it (Mono's grid does not take a column added later).
+        Dim MyDataColumn As New DataColumn("Sel")
+        MyDataColumn.DataType = Type.GetType("System.Boolean")
+        MyDataColumn.DefaultValue = True
+        ListDt.Columns.Add(MyDataColumn)
         DgOrd.Refresh()
         DgOrd.DataSource = ListDt
         DgOrd.EnableHeadersVisualStyles = False
         DgOrd.ColumnHeadersDefaultCellStyle.BackColor = Color.SteelBlue
         DgOrd.ColumnHeadersDefaultCellStyle.ForeColor = Color.White
-        ' Sel is added after binding, with a default of True, so every listed entry starts ticked.
-        Dim MyDataColumn As New DataColumn("Sel")
-        MyDataColumn.DataType = Type.GetType("System.Boolean")
-        MyDataColumn.DefaultValue = True
-        ListDt.Columns.Add(MyDataColumn)
         ' The code and Name columns must be present in what GetList returns.
         With DgOrd.Columns
             .Item("code").Visible = False
