@@ -5,7 +5,9 @@
 ' (sql/accounts.vouchers.sql) with the accounts (acmas, acaddress). The stock reports are given the
 ' inventory catalog (m_InvConstring); the products (promas) and their stock batches (stomas) are in
 ' the accounts catalog of the same year (sql/accounts.products.sql), which the master's yearmas names.
-Imports System.Globalization
+' The stock statement, ledger and movement and the non-moving items take the stock's movements from
+' the sales and delivery note lines (sql/accounts.Sales.sql) and the posted stock adjustments
+' (sql/accounts.Purchase.sql); the indent report reads the branch indents (sql/accounts.Purchase.sql).
 Imports System.Xml
 Imports Npgsql
 
