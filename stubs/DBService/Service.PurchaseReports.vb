@@ -288,6 +288,20 @@ Partial Public Class DBService
             "from x order by movper desc, pm_nm",
             "bc", UCase(Trim(Brcod)), "code", Trim(Code), "o", StmDate(Dt).AddDays(1), "c", StmDate(dtt).AddDays(1))
     End Function
+    ''' <summary>
+    ''' The combo ledger: each sale of a combo pack (combopack, combodet) dated dtf to dtt in branch
+    ''' Brcod, with the quantity of each of its items that went out with it (packs sold times the
+    ''' item's quantity in the pack).
+    ''' </summary>
+    Public Function fvGetCOMBOLEDGER(ByVal Scon As String, ByVal dtf As String, ByVal dtt As String, ByVal Brcod As String, ByVal wusr As String, ByVal wpwd As String) As DataSet
+        Return GetDataSet(StockCon(Scon), "select c.co_pmcod, cp.pm_nm as co_nm, d.sd_dt, d.sd_no, d.sd_brcod, " &
+            "(coalesce(d.sd_qty, 0) + coalesce(d.sd_frq, 0)) / coalesce(nullif(d.sd_bun, 0), 1) as co_qty, cd.cd_slno, cd.cd_pmcod, ip.pm_nm as cd_nm, " &
+            "(coalesce(d.sd_qty, 0) + coalesce(d.sd_frq, 0)) / coalesce(nullif(d.sd_bun, 0), 1) * coalesce(cd.cd_qty, 0) as cd_qty " &
+            "from saldet d join combopack c on c.co_pmcod = d.sd_pc join combodet cd on cd.cd_coid = c.co_id " &
+            "left join promas cp on cp.pm_cod = c.co_pmcod left join promas ip on ip.pm_cod = cd.cd_pmcod " &
+            "where d.sd_dt >= @f and d.sd_dt < @t and (@bc = '' or d.sd_brcod = @bc) order by c.co_pmcod, d.sd_dt, d.sd_no, d.sd_id, cd.cd_slno",
+            "f", StmDate(dtf), "t", StmDate(dtt).AddDays(1), "bc", UCase(Trim(Brcod)))
+    End Function
 #End Region
 
 End Class
