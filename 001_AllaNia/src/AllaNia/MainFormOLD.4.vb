@@ -289,5 +289,7 @@ Partial Public Class MainFormOLD
 
 
 
+
+
 End Class
 End Namespace

@@ -829,5 +829,45 @@ Partial Public Class Mainform
 
 
 
+    Private Sub GRNEntryToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GRNEntryToolStripMenuItem.Click
+        ' GRN entry is entered through the Purchase form.
+        Dim form As New Purchase
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    Private Sub BillingToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BillingToolStripMenuItem.Click
+        Dim form As New Billing
+        form.MdiParent = Me
+        ' Billing mode uses index 0 and keeps the caption from the designer. Only the DC and
+        ' branch transfer entries overwrite LblCaption.
+        form.CmbBtyp.SelectedIndex = 0
+        form.Show()
+    End Sub
+
+    Private Sub DCToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DCToolStripMenuItem.Click
+        Dim form As New Billing
+        form.MdiParent = Me
+        ' Billing serves three modes chosen by CmbBtyp: index 0 is billing, 1 is branch transfer
+        ' and 2 is DC. The index is set before Show, so the combo already holds it when the form's
+        ' Load runs. An index at or beyond the combo's item count throws
+        ' ArgumentOutOfRangeException.
+        form.CmbBtyp.SelectedIndex = 2
+        form.LblCaption.Text = "DC"
+        form.Show()
+    End Sub
+
+    Private Sub BranchTransferToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BranchTransfer.Click
+        Dim form As New Billing
+        form.MdiParent = Me
+        ' Branch transfer mode of the shared Billing form. The caption is changed here so the user
+        ' can tell this window apart from plain billing.
+        form.CmbBtyp.SelectedIndex = 1
+        form.LblCaption.Text = "BRANCH TRANSFER"
+        form.Show()
+    End Sub
+
+
+
 End Class
 End Namespace

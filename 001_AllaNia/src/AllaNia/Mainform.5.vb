@@ -549,5 +549,38 @@ Partial Public Class Mainform
 
 
 
+    Private Sub GSTR1HSNToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GSTR1HSNToolStripMenuItem.Click
+        Dim ds As New GSTR1HSNNEW
+        ds.MdiParent = Me
+        ds.Show()
+    End Sub
+
+    Private Sub Einv_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Einv.Click
+        Dim frm1 As New EINVUpload
+        frm1.MdiParent = Me
+        frm1.Show()
+    End Sub
+
+
+
+    Private Sub POSBillingToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles POSBillingToolStripMenuItem.Click
+        Dim frm1 As New POSNEW
+        frm1.MdiParent = Me
+        frm1.Show()
+    End Sub
+
+    Private Sub GSTR1B2BToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GSTR1B2BToolStripMenuItem.Click
+        Dim ds As New GSTR1B2B
+        ds.MdiParent = Me
+        ds.Show()
+
+    End Sub
+
+    Private Sub GSTR1B2CSToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GSTR1B2CSToolStripMenuItem.Click
+        Dim ds As New GSTR1B2CS
+        ds.MdiParent = Me
+        ds.Show()
+    End Sub
+
 End Class
 End Namespace

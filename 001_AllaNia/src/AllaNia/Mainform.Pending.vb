@@ -478,23 +478,9 @@ Partial Public Class Mainform
         frm1.Show()
     End Sub
 
-    ' from Mainform.5.vb: GSTR1HSNNEW
-    Private Sub GSTR1HSNToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GSTR1HSNToolStripMenuItem.Click
-        Dim ds As New GSTR1HSNNEW
-        ds.MdiParent = Me
-        ds.Show()
-    End Sub
-
     ' from Mainform.5.vb: Backup
     Private Sub BackupToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BackupToolStripMenuItem.Click
         Dim frm1 As New Backup
-        frm1.MdiParent = Me
-        frm1.Show()
-    End Sub
-
-    ' from Mainform.5.vb: EINVUpload
-    Private Sub Einv_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Einv.Click
-        Dim frm1 As New EINVUpload
         frm1.MdiParent = Me
         frm1.Show()
     End Sub
@@ -518,48 +504,6 @@ Partial Public Class Mainform
         Dim C As New Redeem
         C.MdiParent = Me
         C.Show()
-    End Sub
-
-    ' from Mainform.4.vb: Purchase
-    Private Sub GRNEntryToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GRNEntryToolStripMenuItem.Click
-        ' GRN entry is entered through the Purchase form.
-        Dim form As New Purchase
-        form.MdiParent = Me
-        form.Show()
-    End Sub
-
-    ' from Mainform.4.vb: Billing
-    Private Sub BillingToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BillingToolStripMenuItem.Click
-        Dim form As New Billing
-        form.MdiParent = Me
-        ' Billing mode uses index 0 and keeps the caption from the designer. Only the DC and
-        ' branch transfer entries overwrite LblCaption.
-        form.CmbBtyp.SelectedIndex = 0
-        form.Show()
-    End Sub
-
-    ' from Mainform.4.vb: Billing
-    Private Sub DCToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DCToolStripMenuItem.Click
-        Dim form As New Billing
-        form.MdiParent = Me
-        ' Billing serves three modes chosen by CmbBtyp: index 0 is billing, 1 is branch transfer
-        ' and 2 is DC. The index is set before Show, so the combo already holds it when the form's
-        ' Load runs. An index at or beyond the combo's item count throws
-        ' ArgumentOutOfRangeException.
-        form.CmbBtyp.SelectedIndex = 2
-        form.LblCaption.Text = "DC"
-        form.Show()
-    End Sub
-
-    ' from Mainform.4.vb: Billing
-    Private Sub BranchTransferToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BranchTransfer.Click
-        Dim form As New Billing
-        form.MdiParent = Me
-        ' Branch transfer mode of the shared Billing form. The caption is changed here so the user
-        ' can tell this window apart from plain billing.
-        form.CmbBtyp.SelectedIndex = 1
-        form.LblCaption.Text = "BRANCH TRANSFER"
-        form.Show()
     End Sub
 
     ' from Mainform.4.vb: LPONEW
@@ -590,28 +534,6 @@ Partial Public Class Mainform
         Dim JI As New JOBISSUE
         JI.MdiParent = Me
         JI.Show()
-    End Sub
-
-    ' from Mainform.5.vb: POSNEW
-    Private Sub POSBillingToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles POSBillingToolStripMenuItem.Click
-        Dim frm1 As New POSNEW
-        frm1.MdiParent = Me
-        frm1.Show()
-    End Sub
-
-    ' from Mainform.5.vb: GSTR1B2B
-    Private Sub GSTR1B2BToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GSTR1B2BToolStripMenuItem.Click
-        Dim ds As New GSTR1B2B
-        ds.MdiParent = Me
-        ds.Show()
-
-    End Sub
-
-    ' from Mainform.5.vb: GSTR1B2CS
-    Private Sub GSTR1B2CSToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GSTR1B2CSToolStripMenuItem.Click
-        Dim ds As New GSTR1B2CS
-        ds.MdiParent = Me
-        ds.Show()
     End Sub
 
 End Class
