@@ -60,6 +60,7 @@ Public Class GstTests
 
     <Fact>
     Public Sub B2CS_sums_the_unregistered_sales_and_exports_them_to_a_workbook()
+        Dim since As DateTime
         Ui.Run(Sub()
                    Dim m = Ui.Login("ADMIN", "admin")
                    Seed()
@@ -71,18 +72,20 @@ Public Class GstTests
                    Assert.Equal(1, Rows(g))
                    Assert.Equal("32", CStr(g.Rows(0).Cells("place").Value))
                    Assert.Equal(200.0, CDbl(g.Rows(0).Cells("txble").Value))
-                   ' Excel: the workbook the grid is dumped into is written when shown.
-                   Dim dir = IO.Path.Combine(IO.Path.GetTempPath(), "Excel")
-                   Dim before = If(IO.Directory.Exists(dir), IO.Directory.GetFiles(dir).Length, 0)
+                   ' Excel: the grid is dumped into a new workbook, written when the program goes idle.
+                   since = DateTime.Now.AddSeconds(-1)
                    f.CmdExcel.PerformClick()
-                   Ui.Until(Function() IO.Directory.Exists(dir) AndAlso IO.Directory.GetFiles(dir).Length > before)
-                   Dim book = New IO.DirectoryInfo(dir).GetFiles().OrderBy(Function(x) x.LastWriteTime).Last().FullName
+                   f.Close()
+               End Sub)
+        Threading.Thread.Sleep(500)
+        Ui.Run(Sub()
+                   Dim dir = IO.Path.Combine(IO.Path.GetTempPath(), "Excel")
+                   Dim book = New IO.DirectoryInfo(dir).GetFiles("*.xlsx").Where(Function(x) x.LastWriteTime >= since).OrderBy(Function(x) x.LastWriteTime).Last().FullName
                    Using z = IO.Compression.ZipFile.OpenRead(book)
                        Dim text = String.Join(" ", z.Entries.Select(Function(en) New IO.StreamReader(en.Open()).ReadToEnd()))
                        Assert.Contains("Summary for B2CS(7)", text)
                        Assert.Contains("200", text)
                    End Using
-                   f.Close()
                End Sub)
     End Sub
 
