@@ -294,6 +294,23 @@ Partial Public Class DBService
             "left join acmas m on m.ac_cod = a.sa_accod where h.sh_no = @no and h.sh_brcod = @br", "no", Trim(Billno), "br", Trim(Brcod))
     End Function
 
+    ''' <summary>
+    ''' The stock rows of product Pmcod in branch Brcod that Billing's stock panel and stock check
+    ''' read (ST_ID, ST_BN, ST_EXP, ST_QTY, ST_SRT, ST_MRP, ST_BARCODE, ST_DT); Id, when not 0, the
+    ''' one row of that id.
+    ''' </summary>
+    Public Function fvGetStockforbillingbranch(ByVal sCons As String, ByVal Pmcod As String, ByVal Opt As Integer, ByVal Id As Double, ByVal Brcod As String, ByVal wusr As String, ByVal wpwd As String) As DataSet
+        Return GetDataSet(sCons, "select ST_ID, ST_COD, ST_BN, ST_EXP, ST_QTY, ST_SRT, ST_MRP, ST_NRT, ST_BARCODE, ST_DT from stomas " &
+            "where st_cod = @pc and st_brcod = @br and (@id = 0 or st_id = @id) order by st_id", "pc", Trim(Pmcod), "br", Trim(Brcod), "id", CLng(Id))
+    End Function
+
+    ''' <summary>The special rates (sr_rate, sr_dis) of product PMCOD in branch BRCOD that hold on DT.</summary>
+    Public Function fvGetSPLRATECODE(ByVal sCons As String, ByVal BRCOD As String, ByVal PMCOD As String, ByVal DT As String, ByVal wusr As String, ByVal wpwd As String) As DataSet
+        Return GetDataSet(sCons, "select sr_rate, sr_dis from splrate where sr_brcod = @br and sr_pmcod = @pc " &
+            "and (sr_dtfr is null or sr_dtfr <= @dt) and (sr_dtto is null or sr_dtto >= @dt) order by sr_id",
+            "br", Trim(BRCOD), "pc", Trim(PMCOD), "dt", Date.ParseExact(DT, "yyyy-MM-dd", CultureInfo.InvariantCulture))
+    End Function
+
     Private Shared Function SalesTxt(ByVal Row As XmlNode, ByVal Name As String) As String
         For Each C As XmlNode In Row.ChildNodes
             If String.Equals(C.LocalName, Name, StringComparison.OrdinalIgnoreCase) Then Return Trim(C.InnerText)

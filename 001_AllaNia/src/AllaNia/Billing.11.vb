@@ -635,7 +635,7 @@ Partial Public Class Billing
         KtFlex1.Rows = 0
         KtFlex1.Clear()
         KtFlex1.Rows = 2 : KtFlex1.FixedRows = 1
-        KtFlex1.Cols = 33
+        KtFlex1.Cols = 35
         KtFlex1.ColWidth(0) = 500
         KtFlex1.ColWidth(1) = 1500
         KtFlex1.ColWidth(2) = 6000
@@ -683,7 +683,7 @@ Partial Public Class Billing
         KtFlex1.ColWidth(27) = 0
         KtFlex1.ColWidth(28) = 0
         KtFlex1.ColWidth(29) = 0
-        KtFlex1.ColWidth(30) = 0 : KtFlex1.ColWidth(31) = 0 : KtFlex1.ColWidth(32) = 0
+        KtFlex1.ColWidth(30) = 0 : KtFlex1.ColWidth(31) = 0 : KtFlex1.ColWidth(32) = 0 : KtFlex1.ColWidth(33) = 0 : KtFlex1.ColWidth(34) = 0
         KtFlex1.TextMatrix(0, 0) = "Sn"
         KtFlex1.TextMatrix(0, 1) = "Code"
         KtFlex1.TextMatrix(0, 2) = "Product                 "
