@@ -139,6 +139,9 @@ Partial Public Class Billing
                 Next
             Next
             Dim m_OfferGrid As DataRow
+            For Each C As String In New String() {"Description", "qty", "Amount", "OM_ID", "oe_pmcod", "om_name", "om_pmcod", "om_amt", "om_qty", "om_dis", "om_typ", "oe_qty", "oe_srt"}
+                If Not OfferDt3.Columns.Contains(C) Then OfferDt3.Columns.Add(New DataColumn(C, GetType(String)))
+            Next
             For Each m_OfferGrid In OfferDt2.Rows
                 OPN = ""
                 OfferDesc = ""
