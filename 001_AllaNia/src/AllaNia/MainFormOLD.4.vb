@@ -285,5 +285,9 @@ Partial Public Class MainFormOLD
 
 
 
+
+
+
+
 End Class
 End Namespace
