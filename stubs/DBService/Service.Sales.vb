@@ -1,5 +1,5 @@
-' Stand-in for the DBService web service: the web methods of the sales screens (POSNEW's counters:
-' CounterOpen, CounterClose; Billing's sales bills and delivery notes and their prints).
+' Stand-in for the DBService web service: the web methods of the sales screens (POSNEW's counters,
+' favourites and voided lines; CounterOpen, CounterClose; Billing's sales bills and delivery notes and their prints).
 Imports System.Globalization
 Imports System.Xml
 Imports Npgsql
@@ -309,6 +309,33 @@ Partial Public Class DBService
         Return GetDataSet(sCons, "select sr_rate, sr_dis from splrate where sr_brcod = @br and sr_pmcod = @pc " &
             "and (sr_dtfr is null or sr_dtfr <= @dt) and (sr_dtto is null or sr_dtto >= @dt) order by sr_id",
             "br", Trim(BRCOD), "pc", Trim(PMCOD), "dt", Date.ParseExact(DT, "yyyy-MM-dd", CultureInfo.InvariantCulture))
+    End Function
+
+    ''' <summary>The favourite groups (ft_sn, ft_nm) whose names POSNEW puts on its five buttons.</summary>
+    Public Function fvGetfavgroup(ByVal sCons As String) As DataSet
+        Return GetDataSet(sCons, "select ft_sn, ft_nm from favgroup order by ft_sn")
+    End Function
+
+    ''' <summary>The items of favourite group slno (FT_ISNO, FT_PMCOD, PM_NM), in order.</summary>
+    Public Function fvGetfavitems(ByVal slno As Integer, ByVal sCons As String) As DataSet
+        Return GetDataSet(sCons, "select f.FT_ISNO, f.FT_PMCOD, p.PM_NM from favitem f left join promas p on p.pm_cod = f.ft_pmcod " &
+            "where f.ft_sn = @sn order by f.ft_isno", "sn", slno)
+    End Function
+
+    ''' <summary>The stock rows of product code (ST_ID, ST_QTY, ST_SRT, ST_MRP) POSNEW picks a line's rate from; Stid, when not 0, that row.</summary>
+    Public Function fvGetWritegridbill(ByVal sCons As String, ByVal code As String, ByVal Stid As Double, ByVal wusr As String, ByVal wpwd As String) As DataSet
+        Return GetDataSet(sCons, "select ST_ID, ST_COD, ST_BRCOD, ST_QTY, ST_SRT, ST_MRP, ST_NRT, ST_BN, ST_EXP from stomas " &
+            "where st_cod = @pc and (@id = 0 or st_id = @id) order by st_id", "pc", Trim(code), "id", CLng(Stid))
+    End Function
+
+    ''' <summary>Records a line taken off a POS bill (its product, the user and the computer).</summary>
+    Public Function fbADD_VOID(ByVal PMCOD As String, ByVal Usr As String, ByVal Comp As String, ByVal sCons As String) As Boolean
+        Try
+            Return Execute(sCons, "insert into voids (vo_pmcod, vo_usr, vo_comp) values (@pc, @usr, @comp)", "pc", Trim(PMCOD), "usr", Usr, "comp", Comp) > 0
+        Catch ex As Exception
+            Console.Error.WriteLine("fbADD_VOID: " & ex.Message)
+            Return False
+        End Try
     End Function
 
     Private Shared Function SalesTxt(ByVal Row As XmlNode, ByVal Name As String) As String
