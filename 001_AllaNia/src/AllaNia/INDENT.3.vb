@@ -217,9 +217,9 @@ Partial Public Class Indent
     Private Sub DgvPend_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DgvPend.CellDoubleClick
         ' CurrentRow is used instead of e, so Enter in DgvPend_KeyDown can call this handler with
         ' Nothing.
-        If Len(Trim(RnullS(DgvPend.Rows(DgvPend.CurrentRow.Index).Cells("vouno").Value))) = 0 Then Exit Sub
+        If Len(Trim(RnullS(DgvPend.Rows(DgvPend.CurrentRow.Index).Cells("VouNo").Value))) = 0 Then Exit Sub
         Editing = True
-        txtVouNo.Text = RnullS(DgvPend.Rows(DgvPend.CurrentRow.Index).Cells("vouno").Value)
+        txtVouNo.Text = RnullS(DgvPend.Rows(DgvPend.CurrentRow.Index).Cells("VouNo").Value)
         FraPending.Visible = False
         PnlTop.Enabled = True
         KtFlex1.Enabled = True
@@ -250,10 +250,10 @@ Partial Public Class Indent
         If e.KeyCode = Keys.Enter Then DgvPend_CellDoubleClick(Me, Nothing) : Exit Sub
         If e.KeyCode = Keys.Delete Then
             If MsgBox("Delete Row", vbYesNo Or vbDefaultButton2) = vbYes Then
-                If Len(Trim(RnullS(DgvPend.Rows(DgvPend.CurrentRow.Index).Cells("vouno").Value))) = 0 Then Exit Sub
+                If Len(Trim(RnullS(DgvPend.Rows(DgvPend.CurrentRow.Index).Cells("VouNo").Value))) = 0 Then Exit Sub
                 ' The indent is deleted for the branch in txtBranch, so that field must hold the
                 ' branch the pending list was loaded for.
-                RctdataFn.DELETEINDENT(rnull(DgvPend.Rows(DgvPend.CurrentRow.Index).Cells("vouno").Value), Trim(txtBranch.Text))
+                RctdataFn.DELETEINDENT(rnull(DgvPend.Rows(DgvPend.CurrentRow.Index).Cells("VouNo").Value), Trim(txtBranch.Text))
                 Get_Pending()
             End If
         End If

@@ -4,7 +4,7 @@ Namespace allaNia
 Partial Public Class Indent
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Srv As allaNia.DBService.DBService
+    Private Srv As New allaNia.DBService.DBService
     Private Lms1dtf As Date
     Private Lms2dtf As Date
     Private Lms1dtt As Date
@@ -12,13 +12,13 @@ Partial Public Class Indent
     Private Cmsdtf As Date
     Private LMS3DTF, LMS3DTT As Date, LMS6DTF As Date, LMS6DTT As Date, LMS12DTF As Date, LMS12DTT As Date
     Private Stid As Double
-    Private SpDt As DataTable
-    Private ProData As ClassProduct
-    Private ProDataFn As ClassProductFn
-    Private Sysc As Classsetmas
-    Private syscFn As ClasssetmasFn
-    Private Stodata As ClassStock
-    Private StodataFn As ClassStockFn
+    Private SpDt As New DataTable
+    Private ProData As New ClassProduct
+    Private ProDataFn As New ClassProductFn
+    Private Sysc As New Classsetmas
+    Private syscFn As New ClasssetmasFn
+    Private Stodata As New ClassStock
+    Private StodataFn As New ClassStockFn
     Private Function Setdata() As Boolean
         Dim xmlSW As New System.IO.StringWriter
         SpDt = New DataTable

@@ -63,10 +63,10 @@ Partial Public Class Indent
         DgvPend.ColumnHeadersDefaultCellStyle.BackColor = Color.SteelBlue
         DgvPend.ColumnHeadersDefaultCellStyle.ForeColor = Color.White
         With DgvPend.Columns
-            .Item("supplier").Width = 200
+            .Item("Supplier").Width = 200
             .Item("Remark").Width = 250
             .Item("VouNo").Width = 50
-            .Item("vouno").HeaderText = "No."
+            .Item("VouNo").HeaderText = "No."
         End With
         DgvPend.Focus()
     End Sub
