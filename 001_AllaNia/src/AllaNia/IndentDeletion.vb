@@ -1,0 +1,83 @@
+Namespace allaNia
+''' <summary>
+''' Inventory's Indent Deletion: the branch's pending indents, as Indent lists them; Delete removes
+''' the chosen one.
+''' </summary>
+Public Class IndentDeletion
+    Private RctdataFn As New ClassReordFn
+    Private Brdata As New ClassBrmas
+    Private BrdataFn As New ClassBrmasFn
+    Private Srv As New DBService.DBService
+
+    Private Sub IndentDeletion_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Srv.Url = m_URL
+        txtBranch.Text = m_DefaultBranch
+        If Len(Trim(m_BranchCode)) <> 0 Then
+            txtBranch.Text = m_BranchCode
+            txtBranch.ReadOnly = True
+        End If
+        BrdataFn.GetBrmas(Trim(txtBranch.Text), Brdata, Srv)
+        LblBranch.Text = Brdata.Brnm
+        Get_Pending()
+    End Sub
+
+    Private Sub Get_Pending()
+        Dim Dt As New DataTable
+        Dim Dd As New DataTable
+        Dd.Columns.Add(New DataColumn("Date", GetType(String)))
+        Dd.Columns.Add(New DataColumn("VouNo", GetType(String)))
+        Dd.Columns.Add(New DataColumn("Supplier", GetType(String)))
+        Dd.Columns.Add(New DataColumn("Remark", GetType(String)))
+        RctdataFn.GetINDENTPending(Dt, Trim(txtBranch.Text))
+        For Each dr As DataRow In Dt.Rows
+            Dd.Rows.Add(Format(Rnulld(dr("BI_DT")), "dd/MM/yyyy"), RnullS(dr("BI_VNO")), RnullS(dr("SU_NM")), RnullS(dr("BI_REM")))
+        Next dr
+        DgvPend.DataSource = Dd
+        DgvPend.EnableHeadersVisualStyles = False
+        DgvPend.ColumnHeadersDefaultCellStyle.BackColor = Color.SteelBlue
+        DgvPend.ColumnHeadersDefaultCellStyle.ForeColor = Color.White
+        With DgvPend.Columns
+            .Item("Supplier").Width = 200
+            .Item("Remark").Width = 250
+            .Item("VouNo").Width = 50
+            .Item("VouNo").HeaderText = "No."
+        End With
+    End Sub
+
+    Private Sub txtBranch_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtBranch.KeyDown
+        If e.KeyCode = Keys.F3 Then m_SrchBranch(txtBranch, "")
+    End Sub
+
+    Private Sub txtBranch_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtBranch.Validating
+        If BtnClose.Focused = True Then Exit Sub
+        BrdataFn.GetBrmas(Trim(txtBranch.Text), Brdata, Srv)
+        If Brdata.BrExists = False Then
+            MsgBox("Invalid Branch")
+            e.Cancel = True
+            Exit Sub
+        End If
+        LblBranch.Text = Brdata.Brnm
+        Get_Pending()
+    End Sub
+
+    Private Sub BtnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnDelete.Click
+        If DgvPend.CurrentRow Is Nothing Then
+            MsgBox("No indent selected")
+            Exit Sub
+        End If
+        If Len(Trim(RnullS(DgvPend.CurrentRow.Cells("VouNo").Value))) = 0 Then Exit Sub
+        If MsgBox("Delete Indent No. " & RnullS(DgvPend.CurrentRow.Cells("VouNo").Value), vbYesNo Or vbDefaultButton2) = vbYes Then
+            RctdataFn.DELETEINDENT(rnull(DgvPend.CurrentRow.Cells("VouNo").Value), Trim(txtBranch.Text))
+            Get_Pending()
+        End If
+    End Sub
+
+    Private Sub BtnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnClose.Click
+        Me.Close()
+    End Sub
+
+    Private Sub IndentDeletion_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+        If e.KeyCode = Keys.Escape Then Me.Close()
+    End Sub
+End Class
+End Namespace
