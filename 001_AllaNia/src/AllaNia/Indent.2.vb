@@ -4,7 +4,7 @@ Namespace allaNia
 Partial Public Class Indent
     Inherits DevExpress.XtraEditors.XtraForm
 
-    Private Srv As allaNia.DBService.DBService
+    Private Srv As New allaNia.DBService.DBService
     Private Lms1dtf As Date
     Private Lms2dtf As Date
     Private Lms1dtt As Date
@@ -12,13 +12,13 @@ Partial Public Class Indent
     Private Cmsdtf As Date
     Private LMS3DTF, LMS3DTT As Date, LMS6DTF As Date, LMS6DTT As Date, LMS12DTF As Date, LMS12DTT As Date
     Private Stid As Double
-    Private SpDt As DataTable
-    Private ProData As ClassProduct
-    Private ProDataFn As ClassProductFn
-    Private Sysc As Classsetmas
-    Private syscFn As ClasssetmasFn
-    Private Stodata As ClassStock
-    Private StodataFn As ClassStockFn
+    Private SpDt As New DataTable
+    Private ProData As New ClassProduct
+    Private ProDataFn As New ClassProductFn
+    Private Sysc As New Classsetmas
+    Private syscFn As New ClasssetmasFn
+    Private Stodata As New ClassStock
+    Private StodataFn As New ClassStockFn
     Private Function Setdata() As Boolean
         Dim xmlSW As New System.IO.StringWriter
         SpDt = New DataTable
@@ -87,7 +87,7 @@ Partial Public Class Indent
         syscFn.GET_SETTINGS(Sysc, Srv)
         With RctData
             .Remark = Trim(TxtRem.Text)
-            .Trhbilldt = DtpBdt.Text
+            .Trhbilldt = DtpBdt.Value
             .Trhsucod = txtSupCode.Text
             .Trhbc = txtBranch.Text
             .Trhvn = txtVouNo.Text
@@ -103,7 +103,7 @@ Partial Public Class Indent
     End Function
     Private Sub ClearAll()
         Clearwarning()
-        DtpBdt.Text = Now
+        DtpBdt.Value = Now
         TxtInto.Text = ""
         txtSupCode.Text = ""
         lblSuplier.Text = ""
@@ -356,11 +356,11 @@ Partial Public Class Indent
         Scatter()
     End Sub
 
-    Private Sub Reord_Activated(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Reord_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         ' The form is maximized each time it is activated.
         Me.WindowState = FormWindowState.Maximized
     End Sub
-    Private Sub SpRct_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub SpRct_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Try
             m_globalformname = ""
             ' Validation is turned off so handlers such as the voucher check cannot cancel the
@@ -372,7 +372,7 @@ Partial Public Class Indent
         End Try
     End Sub
 
-    Private Sub SpRct_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub SpRct_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
 
             If MsgBox("Do You Want to Exit", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2) = MsgBoxResult.Yes Then
@@ -391,7 +391,7 @@ Partial Public Class Indent
             System.Windows.Forms.SendKeys.Send("{tab}")
         End If
     End Sub
-    Private Sub SpRct_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub SpRct_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         ' Semicolons are not allowed in typed text.
         If e.KeyChar = ";" Then
             e.KeyChar = ""

@@ -17,8 +17,8 @@ Partial Public Class Indent
     Dim Lms1 As Double
     Dim Lms2 As Double
     Dim Editing As Boolean
-    Dim RctData As ClassReord
-    Dim RctdataFn As ClassReordFn
+    Dim RctData As New ClassReord
+    Dim RctdataFn As New ClassReordFn
     Dim Dt As DataTable
     Dim Supdata As New ClassAcmas
     Dim SupdataFn As New ClassAcmasFn
@@ -63,10 +63,10 @@ Partial Public Class Indent
         DgvPend.ColumnHeadersDefaultCellStyle.BackColor = Color.SteelBlue
         DgvPend.ColumnHeadersDefaultCellStyle.ForeColor = Color.White
         With DgvPend.Columns
-            .Item("supplier").Width = 200
+            .Item("Supplier").Width = 200
             .Item("Remark").Width = 250
             .Item("VouNo").Width = 50
-            .Item("vouno").HeaderText = "No."
+            .Item("VouNo").HeaderText = "No."
         End With
         DgvPend.Focus()
     End Sub
@@ -82,7 +82,7 @@ Partial Public Class Indent
             Cnt = 0
             If Editing = True Then
                 With RctData
-                    DtpBdt.Text = .Trhbilldt
+                    DtpBdt.Value = .Trhbilldt
                     TxtRem.Text = .Remark
                     txtSupCode.Text = .Trhsucod
                     txtBranch.Text = .Trhbc

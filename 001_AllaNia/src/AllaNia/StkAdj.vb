@@ -29,7 +29,7 @@ Public Class StkAdj
         On Error Resume Next
         If Editing = True Then
             With SpBilldata
-                MskDate.Text = .Sbdt
+                MskDate.Value = .Sbdt
 
             End With
         End If
@@ -189,8 +189,8 @@ Public Class StkAdj
             For i = 1 To m_rssp.Columns.Count - 1
                 Lvi.SubItems.Add(RnullS(row(i)))
             Next
-            ' Column 4 of the stock result is summed as the total shown in LblStock.
-            w_sTotal = w_sTotal + rnull(row(4))
+            ' Column 6 of the stock result (st_qty) is summed as the total shown in LblStock.
+            w_sTotal = w_sTotal + rnull(row(6))
 
         Next
 
@@ -363,7 +363,7 @@ Public Class StkAdj
         M_SpDt.WriteXml(str)
         With SpBilldata
             .Sbhvn = Val(txtVouNo.Text)
-            .Sbdt = MskDate.Text
+            .Sbdt = MskDate.Value
             .Sbhbc = txtBranch.Text
             .Sbhvn = txtVouNo.Text
             .Spdet = str.ToString()
@@ -381,7 +381,7 @@ Public Class StkAdj
 
     Private Sub ClearAll()
 
-        MskDate.Text = m_Date
+        MskDate.Value = m_Date
         txtVouNo.Text = SpBilldataFn.GetVouno()
         ' SpDt is the grid's data source after Scatter or AddtoGrid, so clearing it empties the
         ' grid.
