@@ -233,7 +233,7 @@ Public Class ClassPurchaseReportfn
         Dim ds As New DataSet
         Try
             Srv.Url = m_URL
-            ds = Srv.fvGetJOBreg(m_InvConstring, Dtf, Dtt, brcod, "SERVICE_USER_1", "SERVICE_PASSWORD_1")
+            ds = Srv.fvGetJOBreg(m_Constring, Dtf, Dtt, brcod, "SERVICE_USER_1", "SERVICE_PASSWORD_1")
             Dttbl = ds.Tables(0)
         Catch ex As Exception
             MessageBox.Show(ex.Message + Environment.NewLine)

@@ -1,0 +1,105 @@
+' Stand-in for the DBService web service: the web methods of job work (issue 20): the job master
+' of Job Entry (JobMas through ClassJobmasFn: fSADDJOBMASXML, fvGetJOBMAS, the work of the
+' client's ADD_JOBMAS and GET_JOBMAS) and the Job Register (JobRegister through
+' ClassPurchaseReportfn.GetJobReg: fvGetJOBreg, the work of RPT_JOBREG).
+Imports Npgsql
+
+Namespace allaNia.DBService
+Partial Public Class DBService
+
+    ' ---- job master ----
+
+    ''' <summary>
+    ''' Saves the job of the DataTable.WriteXml document Ts (DocumentElement/Table, CJM_* columns)
+    ''' as ADD_JOBMAS does: Editdata 0 numbers a new job 'J-' + the branch's prefix + (BR_JOBNO + 1)
+    ''' and counts BR_JOBNO on; otherwise job Jobno of branch Brcod is updated. A row whose product
+    ''' (CJM_PMCOD) is not in PROMAS is not saved. Answers "JOBNO" + the job number, or the error.
+    ''' </summary>
+    Public Function fSADDJOBMASXML(ByVal Ts As String, ByVal sC As String, ByVal Editdata As Integer, ByVal Jobno As String, ByVal Brcod As String,
+                                   ByVal wusr As String, ByVal wpwd As String) As String
+        Try
+            Dim Rows As List(Of XmlData) = TableRows(Ts)
+            Using Cn As NpgsqlConnection = Connect(sC)
+                Using Tr As NpgsqlTransaction = Cn.BeginTransaction()
+                    Dim No As String = Trim(Jobno)
+                    Dim Brid As Object = Nothing
+                    If Editdata = 0 Then
+                        Using Cmd As NpgsqlCommand = Command(Cn, "select br_id, trim(coalesce(br_prefix, ''))::text, coalesce(br_jobno, 0)::float8 from brmas where br_cod = @br",
+                                                             New Object() {"br", Trim(Brcod)})
+                            Using Rd As NpgsqlDataReader = Cmd.ExecuteReader()
+                                If Rd.Read() Then
+                                    Brid = Rd.GetValue(0)
+                                    No = "J-" & Rd.GetString(1) & CStr(CLng(Rd.GetDouble(2)) + 1)
+                                Else
+                                    No = "J-1"
+                                End If
+                            End Using
+                        End Using
+                    End If
+                    For Each X As XmlData In Rows
+                        Dim Pmid As Object = Scalar(Cn, "select pm_id from promas where pm_cod = @c", "c", X.Text("CJM_PMCOD"))
+                        If Pmid Is Nothing Then Continue For
+                        Dim Pars() As Object = {"no", No, "dt", JobDate(X.Text("CJM_DT")), "accod", X.Text("CJM_ACCOD"), "acid", X.Num("CJM_ACID"),
+                            "rmcod", X.Text("CJM_RMCOD"), "rmid", X.Num("CJM_RMID"), "des2", X.Text("CJM_DES2"), "lpo", X.Text("CJM_LPO"),
+                            "lpodt", JobDate(X.Text("CJM_LPODT")), "des", X.Text("CJM_DES"), "qty", X.Num("CJM_QTY"), "br", Trim(Brcod),
+                            "brid", If(Brid, CObj(X.Num("CJM_BRID"))), "usr", X.Text("CJM_USR"), "pmcod", X.Text("CJM_PMCOD"), "pmid", Pmid,
+                            "rate", X.Num("CJM_RATE"), "dflg", If(X.Text("CJM_DFLG") = "", Nothing, CObj(X.Int("CJM_DFLG")))}
+                        If Editdata = 0 Then
+                            Run(Cn, "insert into jobmas (jm_no, jm_dt, jm_accod, jm_acid, jm_rmcod, jm_rmid, jm_des2, jm_lpo, jm_lpodt, jm_des, jm_qty, " &
+                                "jm_brcod, jm_brid, jm_usr, jm_pmcod, jm_pmid, jm_rate, jm_dflg) values (@no, @dt, @accod, @acid, @rmcod, @rmid, @des2, @lpo, " &
+                                "@lpodt, @des, @qty, @br, @brid, @usr, @pmcod, @pmid, @rate, @dflg)", Pars)
+                        Else
+                            Run(Cn, "update jobmas set jm_dt = @dt, jm_accod = @accod, jm_acid = @acid, jm_rmcod = @rmcod, jm_rmid = @rmid, jm_rate = @rate, " &
+                                "jm_dflg = @dflg, jm_des2 = @des2, jm_lpo = @lpo, jm_lpodt = @lpodt, jm_des = @des, jm_qty = @qty, jm_usr = @usr, " &
+                                "jm_pmcod = @pmcod, jm_pmid = @pmid where jm_no = @no and jm_brcod = @br", Pars)
+                        End If
+                    Next
+                    If Editdata = 0 Then Run(Cn, "update brmas set br_jobno = coalesce(br_jobno, 0) + 1 where br_cod = @br", "br", Trim(Brcod))
+                    Tr.Commit()
+                    Return "JOBNO" & No
+                End Using
+            End Using
+        Catch ex As Exception
+            Return ex.Message
+        End Try
+    End Function
+
+    ''' <summary>A yyyy-MM-dd (or yyyy/MM/dd) date of the client's XML, or Nothing when it is none.</summary>
+    Private Shared Function JobDate(ByVal S As String) As Object
+        Dim D As Date
+        If Date.TryParse(Replace(Trim(S), "/", "-"), Globalization.CultureInfo.InvariantCulture, Globalization.DateTimeStyles.None, D) Then Return D
+        Return Nothing
+    End Function
+
+    ''' <summary>The job of that number in that branch, the columns of GET_JOBMAS.</summary>
+    Public Function fvGetJOBMAS(ByVal sC As String, ByVal sCode As String, ByVal Brcod As String) As DataSet
+        Return GetDataSet(sC, "select JM_NO, JM_ID, JM_DT, JM_ACCOD, JM_ACID, JM_RMCOD, JM_DFLG, JM_RMID, JM_DES2, JM_LPO, JM_LPODT, JM_DES, JM_QTY, " &
+            "JM_BRCOD, JM_RATE, JM_BRID, JM_USR, JM_BILLNO, JM_BDT, JM_FLG, JM_PMCOD from jobmas where jm_no = @no and jm_brcod = @br",
+            "no", Trim(sCode), "br", Trim(Brcod))
+    End Function
+
+    ' ---- job register ----
+
+    ''' <summary>
+    ''' The jobs dated Dtfr to Dtto (yyyy/MM/dd) of branch Brcod, or of every branch when it is
+    ''' empty, with the columns of RPT_JOBREG; NOS counts the job's issue lines (DCSALDET) with a
+    ''' quantity, where that table is there.
+    ''' </summary>
+    Public Function fvGetJOBreg(ByVal Scon As String, ByVal Dtfr As String, ByVal Dtto As String, ByVal Brcod As String, ByVal Wsname As String, ByVal WsPwd As String) As DataSet
+        Using Cn As NpgsqlConnection = Connect(Scon)
+            Dim Nos As String = "0"
+            If Scalar(Cn, "select to_regclass('dcsaldet')::text") IsNot Nothing Then
+                Nos = "(select count(*) from dcsaldet where sd_jobid = jm_id and coalesce(sd_qty, 0) > 0)"
+            End If
+            Dim Sql As String = "select JM_BRCOD as Branch, JM_NO as JobNo, JM_DT as Date, JM_LPO as OrderNo, JM_ACCOD as Code, AC_NM as Party, RM_NM as SalesMan, " &
+                "JM_DES as JobName, jm_qty as Qty, coalesce(jm_qty, 0) * coalesce(jm_rate, 0) as Amount, " &
+                "case when coalesce(jm_flg, '') = 'B' then jm_billno else '' end as BillNo, case when coalesce(jm_flg, '') = 'B' then jm_bdt end as BillDate, " &
+                "JM_USR as EnteredBy, jm_flg as Flg, JM_ID as ID, " & Nos & " as NOS " &
+                "from jobmas left join repmas on jm_rmid = rm_id join acmas on jm_acid = ac_id " &
+                "where to_char(jm_dt, 'YYYY/MM/DD') between @dtf and @dtt and (@br = '' or jm_brcod = @br) "
+            Sql &= If(Trim(Brcod) = "", "order by 3, 13, 2", "order by jm_dt, jm_id, jm_no")
+            Return Fill(Cn, Sql, Sql, New Object() {"dtf", Trim(Dtfr), "dtt", Trim(Dtto), "br", Trim(Brcod)})
+        End Using
+    End Function
+End Class
+End Namespace
