@@ -1,7 +1,8 @@
 ' Stand-in for the DBService web service: the web methods of job work (issue 20): the job master
 ' of Job Entry (JobMas through ClassJobmasFn: fSADDJOBMASXML, fvGetJOBMAS, the work of the
 ' client's ADD_JOBMAS and GET_JOBMAS) and the Job Register (JobRegister through
-' ClassPurchaseReportfn.GetJobReg: fvGetJOBreg, the work of RPT_JOBREG).
+' ClassPurchaseReportfn.GetJobReg: fvGetJOBreg, the work of RPT_JOBREG) and job inward (JOBINWARD
+' through ClassGRctFn: fbAddTjobinward, fDGetTJINWARDVou, fvGetTjobinward, fsUpdateJOBINWARD).
 Imports Npgsql
 
 Namespace allaNia.DBService
@@ -100,6 +101,85 @@ Partial Public Class DBService
             Sql &= If(Trim(Brcod) = "", "order by 3, 13, 2", "order by jm_dt, jm_id, jm_no")
             Return Fill(Cn, Sql, Sql, New Object() {"dtf", Trim(Dtfr), "dtt", Trim(Dtto), "br", Trim(Brcod)})
         End Using
+    End Function
+
+    ' ---- job inward ----
+
+    ''' <summary>The next job inward number of the branch: one above its highest.</summary>
+    Public Function fDGetTJINWARDVou(ByVal sCons As String, ByVal BRCOD As String, ByVal wusr As String, ByVal wpwd As String) As Double
+        Using Cn As NpgsqlConnection = Connect(sCons)
+            Return CDbl(Scalar(Cn, "select (coalesce(max(jh_vn), 0) + 1)::float8 from jobinwardhead where jh_brcod = @br", "br", Trim(BRCOD)))
+        End Using
+    End Function
+
+    ''' <summary>
+    ''' Saves the job inward of the serialised ClassGRct Ts (number Trhvn of branch Trhbc; 0 takes
+    ''' the next) with the lines of Orddet (DocumentElement/Table, JD_* columns); a voucher of that
+    ''' number is replaced. Answers its number, 0 when nothing was saved.
+    ''' </summary>
+    Public Function fbAddTjobinward(ByVal Ts As String, ByVal sCons As String, ByVal Orddet As String, ByVal wusr As String, ByVal wpwd As String) As Double
+        Try
+            Dim X As New XmlData(Ts)
+            Dim Br As String = X.Text("Trhbc")
+            Dim Vn As Double = X.Num("Trhvn")
+            Using Cn As NpgsqlConnection = Connect(sCons)
+                Using Tr As NpgsqlTransaction = Cn.BeginTransaction()
+                    If Vn <= 0 Then Vn = CDbl(Scalar(Cn, "select (coalesce(max(jh_vn), 0) + 1)::float8 from jobinwardhead where jh_brcod = @br", "br", Br))
+                    Run(Cn, "delete from jobinwarddet where jd_vn = @vn and jd_brcod = @br", "vn", Vn, "br", Br)
+                    Run(Cn, "delete from jobinwardhead where jh_vn = @vn and jh_brcod = @br", "vn", Vn, "br", Br)
+                    Dim Hid As Object = Scalar(Cn, "insert into jobinwardhead (jh_vn, jh_brcod, jh_bdt, jh_rn, jh_sucod, jh_tot) values (@vn, @br, @bdt, @rn, @su, @tot) returning jh_id",
+                        "vn", Vn, "br", Br, "bdt", JobDate(Left(X.Text("Trhbilldt"), 10)), "rn", X.Text("Trhbillno"), "su", X.Text("Trhsucod"), "tot", X.Num("TrhTot"))
+                    For Each D As XmlData In TableRows(Orddet)
+                        Run(Cn, "insert into jobinwarddet (jd_hid, jd_vn, jd_brcod, jd_sno, jd_pmcod, jd_pmid, jd_qty, jd_rate, jd_tot, jd_purity) " &
+                            "values (@hid, @vn, @br, @sno, @pc, @pmid, @qty, @rate, @tot, @purity)",
+                            "hid", Hid, "vn", Vn, "br", Br, "sno", D.Int("JD_SNO"), "pc", D.Text("JD_PMCOD"), "pmid", D.Num("JD_PMID"), "qty", D.Num("JD_QTY"),
+                            "rate", D.Num("JD_RATE"), "tot", D.Num("JD_TOT"), "purity", D.Num("JD_PURITY"))
+                    Next
+                    Tr.Commit()
+                End Using
+            End Using
+            Return Vn
+        Catch ex As Exception
+            Console.Error.WriteLine("fbAddTjobinward: " & ex.Message)
+            Return 0
+        End Try
+    End Function
+
+    ''' <summary>The job inward of that number and branch (JH_* and the party's name as SU_NM), its lines (JD_* with PM_NM) in RsDet.</summary>
+    Public Function fvGetTjobinward(ByVal sCons As String, ByVal DVn As Double, ByVal Brcod As String, ByRef RsDet As DataSet, ByVal wusr As String, ByVal wpwd As String) As DataSet
+        RsDet = GetDataSet(sCons, "select JD_SNO, JD_PMCOD, PM_NM, JD_QTY, JD_RATE, JD_TOT, JD_PMID, JD_PURITY from jobinwarddet left join promas on jd_pmcod = pm_cod " &
+            "where jd_vn = @vn and jd_brcod = @br order by jd_sno", "vn", DVn, "br", Trim(Brcod))
+        Return GetDataSet(sCons, "select JH_VN, JH_BRCOD, JH_BDT, JH_RN, JH_SUCOD, JH_TOT, JH_FLG, AC_NM as SU_NM from jobinwardhead left join acmas on jh_sucod = ac_cod " &
+            "where jh_vn = @vn and jh_brcod = @br", "vn", DVn, "br", Trim(Brcod))
+    End Function
+
+    ''' <summary>
+    ''' Takes the lines of the saved job inward (number Trhvn of branch Trhbc in Ts) into the job
+    ''' stock in place of what an earlier update of it took in, and marks it updated. Answers the
+    ''' message, with the voucher number from its 27th character (JOBINWARD shows that part).
+    ''' </summary>
+    Public Function fsUpdateJOBINWARD(ByVal Ts As String, ByVal sCons As String, ByVal Usr As String, ByVal Decpos As Integer, ByVal Dt As String, ByVal Orddet As String,
+                                      ByVal wusr As String, ByVal wpwd As String) As String
+        Try
+            Dim X As New XmlData(Ts)
+            Dim Br As String = X.Text("Trhbc")
+            Dim Vn As Double = X.Num("Trhvn")
+            Using Cn As NpgsqlConnection = Connect(sCons)
+                Using Tr As NpgsqlTransaction = Cn.BeginTransaction()
+                    If Run(Cn, "update jobinwardhead set jh_flg = 'U', jh_usr = @usr where jh_vn = @vn and jh_brcod = @br", "usr", Trim(Usr), "vn", Vn, "br", Br) = 0 Then
+                        Return "Job inward not found".PadRight(26) & CStr(Vn)
+                    End If
+                    Run(Cn, "delete from jobstomas where st_typ = 'JI' and st_vn = @vn and st_brcod = @br", "vn", Vn, "br", Br)
+                    Run(Cn, "insert into jobstomas (st_cod, st_pmid, st_brcod, st_dt, st_vn, st_typ, st_sucod, st_qty, st_prt, st_purity) " &
+                        "select jd_pmcod, jd_pmid, jd_brcod, coalesce(jh_bdt, @dt), jd_vn, 'JI', jh_sucod, jd_qty, jd_rate, jd_purity " &
+                        "from jobinwarddet join jobinwardhead on jd_hid = jh_id where jd_vn = @vn and jd_brcod = @br", "dt", JobDate(Dt), "vn", Vn, "br", Br)
+                    Tr.Commit()
+                End Using
+            End Using
+            Return "Job inward updated".PadRight(26) & CStr(Vn)
+        Catch ex As Exception
+            Return ex.Message
+        End Try
     End Function
 End Class
 End Namespace
