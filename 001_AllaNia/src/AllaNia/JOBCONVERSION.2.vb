@@ -149,7 +149,7 @@ Partial Public Class JOBCONVERSION
         Try
             If Editing = True Then
                 With RctData
-                    DtpBdt.Text = .Trhbilldt
+                    DtpBdt.Value = .Trhbilldt
                     txtSupCode.Text = .Trhsucod
                     AcdataFn.GetAcmas(txtSupCode.Text, Acdata, DbService1)
                     ' The tags hold the ids from the supplier and branch lookups, not the typed

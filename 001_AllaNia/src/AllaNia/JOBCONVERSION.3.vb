@@ -62,7 +62,7 @@ Partial Public Class JOBCONVERSION
 
         Nogroup = False
         NewProd = False
-        DtpBdt.Text = Now()
+        DtpBdt.Value = Now()
         txtSupCode.Text = ""
         lblSuplier.Text = ""
         LblTot.Text = ""

@@ -126,7 +126,7 @@ Partial Public Class JOBINWARD
                 ' Header fields are restored only when editing. The grid is reloaded from Dt in
                 ' every case.
                 If Editing Then
-                    DtpBdt.Text = .Trhbilldt
+                    DtpBdt.Value = .Trhbilldt
                     txtSupCode.Text = .Trhsucod
                     Call AcdataFn.GetAcmas(txtSupCode.Text, Acdata, DbService1)
                     txtSupCode.Tag = Acdata.Acid
@@ -226,7 +226,7 @@ Partial Public Class JOBINWARD
         LblTin.Text = ""
         Nogroup = False
         NewProd = False
-        DtpBdt.Text = Now
+        DtpBdt.Value = Now
         txtSupCode.Text = ""
         txtBillNo.Text = ""
         lblSuplier.Text = ""

@@ -59,7 +59,7 @@ Partial Public Class JOBOUTWARD
         Try
             If Editing Or BtnEdit.Tag = "Y" Then
                 With RctData
-                    DtpBdt.Text = .Trhbilldt
+                    DtpBdt.Value = .Trhbilldt
                     txtSupCode.Text = (.Trhsucod)
                     AcdataFn.GetAcmas(txtSupCode.Text, Acdata, DbService1)
                     txtSupCode.Tag = Acdata.Acid
@@ -158,7 +158,7 @@ Partial Public Class JOBOUTWARD
         Nogroup = False
         NewProd = False
 
-        DtpBdt.Text = Now
+        DtpBdt.Value = Now
         txtSupCode.Text = ""
         lblSuplier.Text = ""
         LblTot.Text = ""
