@@ -38,7 +38,7 @@ Partial Public Class JOBCONVERSION
             SpDt.WriteXml(HdrSp)
             With RctData
                 ' CDate parses the picker's display text with the current culture.
-                .Trhbilldt = CDate(DtpBdt.Text)
+                .Trhbilldt = DtpBdt.Value
                 .Trhsucod = txtSupCode.Text
                 .Trhbc = txtBranch.Text
                 .Trhvn = txtVouNo.Text

@@ -206,7 +206,7 @@ Partial Public Class JOBINWARD
             SpDt.TableName = "Table"
             SpDt.WriteXml(stringWriter2)
             With RctData
-                .Trhbilldt = DtpBdt.Text
+                .Trhbilldt = DtpBdt.Value
                 .Trhsucod = txtSupCode.Text
                 .Trhbc = txtBranch.Text
                 .Trhbillno = txtBillNo.Text

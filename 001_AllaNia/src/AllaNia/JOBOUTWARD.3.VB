@@ -136,7 +136,7 @@ Partial Public Class JOBOUTWARD
             SpDt.WriteXml(SpStringWriter)
 
             With RctData
-                .Trhbilldt = DtpBdt.Text
+                .Trhbilldt = DtpBdt.Value
                 .Trhsucod = txtSupCode.Text
                 .Trhbc = txtBranch.Text
                 .Trhvn = txtVouNo.Text
