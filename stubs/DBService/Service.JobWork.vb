@@ -2,7 +2,8 @@
 ' of Job Entry (JobMas through ClassJobmasFn: fSADDJOBMASXML, fvGetJOBMAS, the work of the
 ' client's ADD_JOBMAS and GET_JOBMAS) and the Job Register (JobRegister through
 ' ClassPurchaseReportfn.GetJobReg: fvGetJOBreg, the work of RPT_JOBREG) and job inward (JOBINWARD
-' through ClassGRctFn: fbAddTjobinward, fDGetTJINWARDVou, fvGetTjobinward, fsUpdateJOBINWARD).
+' through ClassGRctFn: fbAddTjobinward, fDGetTJINWARDVou, fvGetTjobinward, fsUpdateJOBINWARD) and the
+' Job Stock Statement (ClassStockReportfn.GetJobStockStatement: fvGetjobStockstatement).
 Imports Npgsql
 
 Namespace allaNia.DBService
@@ -180,6 +181,26 @@ Partial Public Class DBService
         Catch ex As Exception
             Return ex.Message
         End Try
+    End Function
+
+    ' ---- job stock statement ----
+
+    ''' <summary>
+    ''' The job stock of each party and product of branch Brcod (every branch when empty): OpStock
+    ''' before dtf, Inward and Outward from dtf to dtt, ClStock up to Dt (dates yyyy/MM/dd).
+    ''' </summary>
+    Public Function fvGetjobStockstatement(ByVal Scon As String, ByVal Dt As String, ByVal dtf As String, ByVal dtt As String, ByVal Brcod As String,
+                                           ByVal wusr As String, ByVal wpwd As String) As DataSet
+        Dim Sql As String = "select st_sucod as SuCode, max(ac_nm) as Party, st_cod as Code, max(pm_nm) as Product, " &
+            "sum(case when st_dt < to_date(@dtf, 'YYYY/MM/DD') then st_qty else 0 end) as OpStock, " &
+            "sum(case when st_dt >= to_date(@dtf, 'YYYY/MM/DD') and st_dt < to_date(@dtt, 'YYYY/MM/DD') + 1 and st_qty > 0 then st_qty else 0 end) as Inward, " &
+            "sum(case when st_dt >= to_date(@dtf, 'YYYY/MM/DD') and st_dt < to_date(@dtt, 'YYYY/MM/DD') + 1 and st_qty < 0 then -st_qty else 0 end) as Outward, " &
+            "sum(case when st_dt < to_date(@dt, 'YYYY/MM/DD') + 1 then st_qty else 0 end) as ClStock " &
+            "from jobstomas left join acmas on st_sucod = ac_cod left join promas on st_cod = pm_cod " &
+            "where (@br = '' or st_brcod = @br) group by st_sucod, st_cod order by 2, 4"
+        Using Cn As NpgsqlConnection = Connect(Scon)
+            Return Fill(Cn, Sql, Sql, New Object() {"dt", Trim(Dt), "dtf", Trim(dtf), "dtt", Trim(dtt), "br", Trim(Brcod)})
+        End Using
     End Function
 End Class
 End Namespace

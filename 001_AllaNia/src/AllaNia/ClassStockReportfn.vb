@@ -93,7 +93,7 @@ Public Class ClassStockReportfn
         Dim Dtset As New DataSet
         Try
             Srv.Url = m_URL
-            Dtset = Srv.fvGetjobStockstatement(m_InvConstring, Format(Dt, "yyyy/MM/dd"), Format(Dtf, "yyyy/MM/dd"), Format(Dtt, "yyyy/MM/dd"), Brcod, "SERVICE_USER", "SERVICE_PASSWORD")
+            Dtset = Srv.fvGetjobStockstatement(m_Constring, Format(Dt, "yyyy/MM/dd"), Format(Dtf, "yyyy/MM/dd"), Format(Dtt, "yyyy/MM/dd"), Brcod, "SERVICE_USER", "SERVICE_PASSWORD")
             Dttbl = Dtset.Tables(0)
 
         Catch ex As Exception
