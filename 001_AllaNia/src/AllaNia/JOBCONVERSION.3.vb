@@ -37,7 +37,7 @@ Partial Public Class JOBCONVERSION
             SpDt.TableName = "Table"
             SpDt.WriteXml(HdrSp)
             With RctData
-                ' CDate parses the picker's display text with the current culture.
+                ' The bill date is the picker's value.
                 .Trhbilldt = DtpBdt.Value
                 .Trhsucod = txtSupCode.Text
                 .Trhbc = txtBranch.Text
