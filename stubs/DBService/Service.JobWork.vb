@@ -3,7 +3,9 @@
 ' client's ADD_JOBMAS and GET_JOBMAS) and the Job Register (JobRegister through
 ' ClassPurchaseReportfn.GetJobReg: fvGetJOBreg, the work of RPT_JOBREG) and job inward (JOBINWARD
 ' through ClassGRctFn: fbAddTjobinward, fDGetTJINWARDVou, fvGetTjobinward, fsUpdateJOBINWARD) and the
-' Job Stock Statement (ClassStockReportfn.GetJobStockStatement: fvGetjobStockstatement).
+' Job Stock Statement (ClassStockReportfn.GetJobStockStatement: fvGetjobStockstatement), job outward
+' (JOBOUTWARD: fbAddTjobOUTWARD, fDGetTJOUTWARDVou, fvGetTjoboutward, fsUpdateJOBOUTWARD) and job
+' production (JOBCONVERSION: fbAddTjobPRODUCION, fDGetTJPRODUCTIONVou, fvGetTjobPRODUCTION, fsUpdateJOBPRODUCTION).
 Imports Npgsql
 
 Namespace allaNia.DBService
@@ -201,6 +203,173 @@ Partial Public Class DBService
         Using Cn As NpgsqlConnection = Connect(Scon)
             Return Fill(Cn, Sql, Sql, New Object() {"dt", Trim(Dt), "dtf", Trim(dtf), "dtt", Trim(dtt), "br", Trim(Brcod)})
         End Using
+    End Function
+
+    ' ---- job outward ----
+
+    ''' <summary>One above the highest number in column Vn of Table for the branch.</summary>
+    Private Shared Function NextJobVou(ByVal Cn As NpgsqlConnection, ByVal Table As String, ByVal Prefix As String, ByVal Br As String) As Double
+        Return CDbl(Scalar(Cn, "select (coalesce(max(" & Prefix & "_vn), 0) + 1)::float8 from " & Table & " where " & Prefix & "_brcod = @br", "br", Trim(Br)))
+    End Function
+
+    ''' <summary>The next job outward number of the branch.</summary>
+    Public Function fDGetTJOUTWARDVou(ByVal sCons As String, ByVal BRCOD As String, ByVal wusr As String, ByVal wpwd As String) As Double
+        Using Cn As NpgsqlConnection = Connect(sCons)
+            Return NextJobVou(Cn, "joboutwardhead", "joh", BRCOD)
+        End Using
+    End Function
+
+    ''' <summary>Saves the job outward of Ts (ClassGRct) with the JOD_* lines of Orddet, replacing one of that number; answers its number, 0 when nothing was saved.</summary>
+    Public Function fbAddTjobOUTWARD(ByVal Ts As String, ByVal sCons As String, ByVal Orddet As String, ByVal wusr As String, ByVal wpwd As String) As Double
+        Try
+            Dim X As New XmlData(Ts)
+            Dim Br As String = X.Text("Trhbc")
+            Dim Vn As Double = X.Num("Trhvn")
+            Using Cn As NpgsqlConnection = Connect(sCons)
+                Using Tr As NpgsqlTransaction = Cn.BeginTransaction()
+                    If Vn <= 0 Then Vn = NextJobVou(Cn, "joboutwardhead", "joh", Br)
+                    Run(Cn, "delete from joboutwarddet where jod_vn = @vn and jod_brcod = @br", "vn", Vn, "br", Br)
+                    Run(Cn, "delete from joboutwardhead where joh_vn = @vn and joh_brcod = @br", "vn", Vn, "br", Br)
+                    Dim Hid As Object = Scalar(Cn, "insert into joboutwardhead (joh_vn, joh_brcod, joh_dt, joh_sucod, joh_tot) values (@vn, @br, @dt, @su, @tot) returning joh_id",
+                        "vn", Vn, "br", Br, "dt", JobDate(Left(X.Text("Trhbilldt"), 10)), "su", X.Text("Trhsucod"), "tot", X.Num("TrhTot"))
+                    For Each D As XmlData In TableRows(Orddet)
+                        Run(Cn, "insert into joboutwarddet (jod_hid, jod_vn, jod_brcod, jod_sno, jod_pmcod, jod_pmid, jod_qty, jod_rate, jod_tot, jod_stid, jod_purity) " &
+                            "values (@hid, @vn, @br, @sno, @pc, @pmid, @qty, @rate, @tot, @stid, @purity)",
+                            "hid", Hid, "vn", Vn, "br", Br, "sno", D.Int("JOD_SNO"), "pc", D.Text("JOD_PMCOD"), "pmid", D.Num("JOD_PMID"), "qty", D.Num("JOD_QTY"),
+                            "rate", D.Num("JOD_RATE"), "tot", D.Num("JOD_TOT"), "stid", D.Num("JOD_STID"), "purity", D.Num("JOD_PURITY"))
+                    Next
+                    Tr.Commit()
+                End Using
+            End Using
+            Return Vn
+        Catch ex As Exception
+            Console.Error.WriteLine("fbAddTjobOUTWARD: " & ex.Message)
+            Return 0
+        End Try
+    End Function
+
+    ''' <summary>The job outward of that number and branch (JOH_* and SU_NM), its lines (JOD_* with PM_NM) in RsDet.</summary>
+    Public Function fvGetTjoboutward(ByVal sCons As String, ByVal DVn As Double, ByVal Brcod As String, ByRef RsDet As DataSet, ByVal wusr As String, ByVal wpwd As String) As DataSet
+        RsDet = GetDataSet(sCons, "select JOD_SNO, JOD_PMCOD, PM_NM, JOD_QTY, JOD_RATE, JOD_TOT, JOD_PMID, JOD_STID, JOD_PURITY from joboutwarddet left join promas on jod_pmcod = pm_cod " &
+            "where jod_vn = @vn and jod_brcod = @br order by jod_sno", "vn", DVn, "br", Trim(Brcod))
+        Return GetDataSet(sCons, "select JOH_VN, JOH_BRCOD, JOH_DT, JOH_SUCOD, JOH_TOT, JOH_FLG, AC_NM as SU_NM from joboutwardhead left join acmas on joh_sucod = ac_cod " &
+            "where joh_vn = @vn and joh_brcod = @br", "vn", DVn, "br", Trim(Brcod))
+    End Function
+
+    ''' <summary>
+    ''' Takes the lines of the saved job outward (Trhvn of branch Trhbc in Ts; EDBILLNO, when
+    ''' editing, is the number it was saved under before) out of the job stock, in place of what an
+    ''' earlier update of it took out. Answers the outward number, which JOBOUTWARD shows and
+    ''' prints, or "Error" and the message.
+    ''' </summary>
+    Public Function fsUpdateJOBOUTWARD(ByVal Ts As String, ByVal EDBILLNO As String, ByVal sCons As String, ByVal Usr As String, ByVal Decpos As Integer, ByVal Dt As String,
+                                       ByVal Orddet As String, ByVal wusr As String, ByVal wpwd As String) As String
+        Try
+            Dim X As New XmlData(Ts)
+            Dim Br As String = X.Text("Trhbc")
+            Dim Vn As Double = X.Num("Trhvn")
+            Using Cn As NpgsqlConnection = Connect(sCons)
+                Using Tr As NpgsqlTransaction = Cn.BeginTransaction()
+                    Dim Old As Double
+                    If Double.TryParse(Trim(EDBILLNO), Old) Then Run(Cn, "delete from jobstomas where st_typ = 'JO' and st_vn = @vn and st_brcod = @br", "vn", Old, "br", Br)
+                    Run(Cn, "delete from jobstomas where st_typ = 'JO' and st_vn = @vn and st_brcod = @br", "vn", Vn, "br", Br)
+                    If Run(Cn, "update joboutwardhead set joh_flg = 'U', joh_usr = @usr where joh_vn = @vn and joh_brcod = @br", "usr", Trim(Usr), "vn", Vn, "br", Br) = 0 Then
+                        Return "Error job outward " & CStr(Vn) & " not found"
+                    End If
+                    Run(Cn, "insert into jobstomas (st_cod, st_pmid, st_brcod, st_dt, st_vn, st_typ, st_sucod, st_qty, st_prt, st_purity) " &
+                        "select jod_pmcod, jod_pmid, jod_brcod, coalesce(joh_dt, @dt), jod_vn, 'JO', coalesce(s.st_sucod, joh_sucod), -jod_qty, jod_rate, jod_purity " &
+                        "from joboutwarddet join joboutwardhead on jod_hid = joh_id left join jobstomas s on s.st_id = jod_stid where jod_vn = @vn and jod_brcod = @br",
+                        "dt", JobDate(Dt), "vn", Vn, "br", Br)
+                    Tr.Commit()
+                End Using
+            End Using
+            Return CStr(Vn)
+        Catch ex As Exception
+            Return "Error " & ex.Message
+        End Try
+    End Function
+
+    ' ---- job production ----
+
+    ''' <summary>The next job production number of the branch.</summary>
+    Public Function fDGetTJPRODUCTIONVou(ByVal sCons As String, ByVal BRCOD As String, ByVal wusr As String, ByVal wpwd As String) As Double
+        Using Cn As NpgsqlConnection = Connect(sCons)
+            Return NextJobVou(Cn, "jobproductionhead", "jph", BRCOD)
+        End Using
+    End Function
+
+    ''' <summary>Saves the job production of Ts (ClassGRct) making product Pmcod (Pmid) from the JPD_* lines of Orddet, replacing one of that number; answers its number, 0 when nothing was saved.</summary>
+    Public Function fbAddTjobPRODUCION(ByVal Ts As String, ByVal sCons As String, ByVal Pmcod As String, ByVal Pmid As Double, ByVal Orddet As String,
+                                       ByVal wusr As String, ByVal wpwd As String) As Double
+        Try
+            Dim X As New XmlData(Ts)
+            Dim Br As String = X.Text("Trhbc")
+            Dim Vn As Double = X.Num("Trhvn")
+            Using Cn As NpgsqlConnection = Connect(sCons)
+                Using Tr As NpgsqlTransaction = Cn.BeginTransaction()
+                    If Vn <= 0 Then Vn = NextJobVou(Cn, "jobproductionhead", "jph", Br)
+                    Run(Cn, "delete from jobproductiondet where jpd_vn = @vn and jpd_brcod = @br", "vn", Vn, "br", Br)
+                    Run(Cn, "delete from jobproductionhead where jph_vn = @vn and jph_brcod = @br", "vn", Vn, "br", Br)
+                    Dim Hid As Object = Scalar(Cn, "insert into jobproductionhead (jph_vn, jph_brcod, jph_dt, jph_sucod, jph_pmcod, jph_pmid, jph_tot) " &
+                        "values (@vn, @br, @dt, @su, @pmcod, @pmid, @tot) returning jph_id",
+                        "vn", Vn, "br", Br, "dt", JobDate(Left(X.Text("Trhbilldt"), 10)), "su", X.Text("Trhsucod"), "pmcod", Trim(Pmcod), "pmid", Pmid, "tot", X.Num("TrhTot"))
+                    For Each D As XmlData In TableRows(Orddet)
+                        Run(Cn, "insert into jobproductiondet (jpd_hid, jpd_vn, jpd_brcod, jpd_sno, jpd_pmcod, jpd_pmid, jpd_qty, jpd_rate, jpd_tot, jpd_aqty, jpd_stid, jpd_purity) " &
+                            "values (@hid, @vn, @br, @sno, @pc, @pmid, @qty, @rate, @tot, @aqty, @stid, @purity)",
+                            "hid", Hid, "vn", Vn, "br", Br, "sno", D.Int("JPD_SNO"), "pc", D.Text("JPD_PMCOD"), "pmid", D.Num("JPD_PMID"), "qty", D.Num("JPD_QTY"),
+                            "rate", D.Num("JPD_RATE"), "tot", D.Num("JPD_TOT"), "aqty", D.Num("JPD_AQTY"), "stid", D.Num("JPD_STID"), "purity", D.Num("JPD_PURITY"))
+                    Next
+                    Tr.Commit()
+                End Using
+            End Using
+            Return Vn
+        Catch ex As Exception
+            Console.Error.WriteLine("fbAddTjobPRODUCION: " & ex.Message)
+            Return 0
+        End Try
+    End Function
+
+    ''' <summary>The job production of that number and branch (JPH_*, SU_NM and the product's PM_NM), its lines (JPD_* with PM_NM) in RsDet.</summary>
+    Public Function fvGetTjobPRODUCTION(ByVal sCons As String, ByVal DVn As Double, ByVal Brcod As String, ByRef RsDet As DataSet, ByVal wusr As String, ByVal wpwd As String) As DataSet
+        RsDet = GetDataSet(sCons, "select JPD_SNO, JPD_PMCOD, PM_NM, JPD_QTY, JPD_RATE, JPD_TOT, JPD_PMID, JPD_AQTY, JPD_STID, JPD_PURITY from jobproductiondet " &
+            "left join promas on jpd_pmcod = pm_cod where jpd_vn = @vn and jpd_brcod = @br order by jpd_sno", "vn", DVn, "br", Trim(Brcod))
+        Return GetDataSet(sCons, "select JPH_VN, JPH_BRCOD, JPH_DT, JPH_SUCOD, JPH_PMCOD, JPH_PMID, JPH_TOT, JPH_FLG, AC_NM as SU_NM, PM_nm from jobproductionhead " &
+            "left join acmas on jph_sucod = ac_cod left join promas on jph_pmcod = pm_cod where jph_vn = @vn and jph_brcod = @br", "vn", DVn, "br", Trim(Brcod))
+    End Function
+
+    ''' <summary>
+    ''' Moves the saved job production (Trhvn of branch Trhbc in Ts) in the job stock, in place of
+    ''' what an earlier update of it moved: its lines go out, and product PMCOD (PMID) comes in
+    ''' with their quantity and added quantity (JPD_QTY + JPD_AQTY). Answers the message, its
+    ''' voucher number from the 27th character (JOBCONVERSION shows that part).
+    ''' </summary>
+    Public Function fsUpdateJOBPRODUCTION(ByVal Ts As String, ByVal sCons As String, ByVal PMCOD As String, ByVal PMID As Double, ByVal Usr As String, ByVal Decpos As Integer,
+                                          ByVal Dt As String, ByVal Orddet As String, ByVal wusr As String, ByVal wpwd As String) As String
+        Try
+            Dim X As New XmlData(Ts)
+            Dim Br As String = X.Text("Trhbc")
+            Dim Vn As Double = X.Num("Trhvn")
+            Using Cn As NpgsqlConnection = Connect(sCons)
+                Using Tr As NpgsqlTransaction = Cn.BeginTransaction()
+                    If Run(Cn, "update jobproductionhead set jph_flg = 'U', jph_usr = @usr where jph_vn = @vn and jph_brcod = @br", "usr", Trim(Usr), "vn", Vn, "br", Br) = 0 Then
+                        Return "Job production not found".PadRight(26) & CStr(Vn)
+                    End If
+                    Run(Cn, "delete from jobstomas where st_typ = 'JP' and st_vn = @vn and st_brcod = @br", "vn", Vn, "br", Br)
+                    Run(Cn, "insert into jobstomas (st_cod, st_pmid, st_brcod, st_dt, st_vn, st_typ, st_sucod, st_qty, st_prt, st_purity) " &
+                        "select jpd_pmcod, jpd_pmid, jpd_brcod, coalesce(jph_dt, @dt), jpd_vn, 'JP', coalesce(s.st_sucod, jph_sucod), -jpd_qty, jpd_rate, jpd_purity " &
+                        "from jobproductiondet join jobproductionhead on jpd_hid = jph_id left join jobstomas s on s.st_id = jpd_stid where jpd_vn = @vn and jpd_brcod = @br",
+                        "dt", JobDate(Dt), "vn", Vn, "br", Br)
+                    Run(Cn, "insert into jobstomas (st_cod, st_pmid, st_brcod, st_dt, st_vn, st_typ, st_sucod, st_qty, st_prt) " &
+                        "select @pmcod, @pmid, jph_brcod, coalesce(jph_dt, @dt), jph_vn, 'JP', jph_sucod, " &
+                        "(select coalesce(sum(coalesce(jpd_qty, 0) + coalesce(jpd_aqty, 0)), 0) from jobproductiondet where jpd_hid = jph_id), 0 " &
+                        "from jobproductionhead where jph_vn = @vn and jph_brcod = @br", "pmcod", Trim(PMCOD), "pmid", PMID, "dt", JobDate(Dt), "vn", Vn, "br", Br)
+                    Tr.Commit()
+                End Using
+            End Using
+            Return "Job production updated".PadRight(26) & CStr(Vn)
+        Catch ex As Exception
+            Return ex.Message
+        End Try
     End Function
 End Class
 End Namespace
