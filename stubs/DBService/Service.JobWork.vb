@@ -5,7 +5,9 @@
 ' through ClassGRctFn: fbAddTjobinward, fDGetTJINWARDVou, fvGetTjobinward, fsUpdateJOBINWARD) and the
 ' Job Stock Statement (ClassStockReportfn.GetJobStockStatement: fvGetjobStockstatement), job outward
 ' (JOBOUTWARD: fbAddTjobOUTWARD, fDGetTJOUTWARDVou, fvGetTjoboutward, fsUpdateJOBOUTWARD) and job
-' production (JOBCONVERSION: fbAddTjobPRODUCION, fDGetTJPRODUCTIONVou, fvGetTjobPRODUCTION, fsUpdateJOBPRODUCTION).
+' production (JOBCONVERSION: fbAddTjobPRODUCION, fDGetTJPRODUCTIONVou, fvGetTjobPRODUCTION, fsUpdateJOBPRODUCTION);
+' rentals (RentIssue, RentReturn through ClassRentalFn: Add_Rental, UPD_Rental, fvGetRenthead, fvGetRentdet,
+' GetPENDINGRENTAL).
 Imports Npgsql
 
 Namespace allaNia.DBService
@@ -370,6 +372,89 @@ Partial Public Class DBService
         Catch ex As Exception
             Return ex.Message
         End Try
+    End Function
+
+    ' ---- rentals ----
+
+    ''' <summary>Writes the rental order of Xs1 (ClassRental) and its lines (Orddet, CRD_* columns) as rental Rhid (0: a new one); answers its id.</summary>
+    Private Function SaveRental(ByVal Cn As NpgsqlConnection, ByVal Xs1 As String, ByVal Orddet As String, ByVal Brcod As String, ByVal Rhid As Double,
+                                ByVal Rhno As String, ByVal Locid As Double, ByVal Returned As Boolean) As Object
+        Dim X As New XmlData(Xs1)
+        Dim Id As Object = Nothing
+        If Rhid > 0 Then Id = Scalar(Cn, "select rh_id from rentsalhead where rh_id = @id", "id", CLng(Rhid))
+        If Id Is Nothing Then Id = Scalar(Cn, "select rh_id from rentsalhead where rh_no = @no and rh_brcod = @br", "no", Trim(Rhno), "br", Trim(Brcod))
+        Dim Pars() As Object = {"br", Trim(Brcod), "brid", X.Num("CRH_BRID"), "no", Trim(Rhno), "dt", JobDate(X.Text("CRH_DT")), "name", X.Text("CRH_NAME"),
+            "ad1", X.Text("CRH_AD1"), "ad2", X.Text("CRH_AD2"), "ad3", X.Text("CRH_AD3"), "mob", X.Text("CRH_MOB"), "adv", X.Num("CRH_ADV"), "typ", X.Int("CRH_TYP"),
+            "dur", X.Int("CRH_DURATION"), "loc", Locid, "accod", X.Text("CRH_ACCOD"), "acid", X.Num("CRH_ACID"), "tot", X.Num("CRH_TOT"), "tax", X.Num("CRH_TAXAMT")}
+        If Id Is Nothing Then
+            Dim Vn As Object = Scalar(Cn, "select coalesce(max(rh_vn), 0) + 1 from rentsalhead where rh_brcod = @br", "br", Trim(Brcod))
+            Id = Scalar(Cn, "insert into rentsalhead (rh_brcod, rh_brid, rh_vn, rh_no, rh_dt, rh_name, rh_ad1, rh_ad2, rh_ad3, rh_mob, rh_flg, rh_adv, rh_typ, rh_duration, " &
+                "rh_locid, rh_accod, rh_acid, rh_tot, rh_taxamt) values (@br, @brid, " & CStr(Vn) & ", @no, @dt, @name, @ad1, @ad2, @ad3, @mob, 0, @adv, @typ, @dur, " &
+                "@loc, @accod, @acid, @tot, @tax) returning rh_id", Pars)
+        Else
+            Run(Cn, "update rentsalhead set rh_name = @name, rh_ad1 = @ad1, rh_ad2 = @ad2, rh_ad3 = @ad3, rh_mob = @mob, rh_adv = @adv, rh_typ = @typ, " &
+                "rh_duration = @dur, rh_locid = @loc, rh_accod = @accod, rh_acid = @acid, rh_tot = @tot, rh_taxamt = @tax" &
+                If(Returned, "", ", rh_dt = @dt") & " where rh_id = " & CStr(CLng(Id)), Pars)
+        End If
+        Run(Cn, "delete from rentsaldet where rd_hid = @id", "id", CLng(Id))
+        For Each D As XmlData In TableRows(Orddet)
+            Run(Cn, "insert into rentsaldet (rd_hid, rd_brcod, rd_sno, rd_pmcod, rd_pmid, rd_qty, rd_bun, rd_rate, rd_tax, rd_tot, rd_stid, rd_inv, rd_taxamt, rd_des, rd_ocod) " &
+                "values (@id, @br, @sno, @pc, @pmid, @qty, @bun, @rate, @tax, @tot, @stid, @inv, @taxamt, @des, @ocod)",
+                "id", CLng(Id), "br", Trim(Brcod), "sno", D.Int("CRD_SNO"), "pc", D.Text("CRD_PMCOD"), "pmid", D.Num("CRD_PMID"), "qty", D.Num("CRD_QTY"),
+                "bun", D.Num("CRD_BUN"), "rate", D.Num("CRD_RATE"), "tax", D.Num("CRD_TAX"), "tot", D.Num("CRD_TOT"), "stid", D.Num("CRD_STID"),
+                "inv", D.Int("CRD_INV"), "taxamt", D.Num("CRD_TAXAMT"), "des", D.Text("CRD_DES"), "ocod", D.Text("CRD_OCOD"))
+        Next
+        Return Id
+    End Function
+
+    ''' <summary>Saves the rental issue Rhno of the branch (a new one, or the one being edited); answers its number, or the error.</summary>
+    Public Function Add_Rental(ByVal Xs1 As String, ByVal xs2 As String, ByVal Brcod As String, ByVal Rhid As Double, ByVal Rhno As String, ByVal Rhvn As Double,
+                               ByVal Locid As Double, ByVal Editdata As Integer, ByVal Wsname As String, ByVal Wpwd As String, ByVal sCons As String) As String
+        Try
+            Using Cn As NpgsqlConnection = Connect(sCons)
+                Using Tr As NpgsqlTransaction = Cn.BeginTransaction()
+                    SaveRental(Cn, Xs1, xs2, Brcod, If(Editdata = 0, 0, Rhid), Rhno, Locid, False)
+                    Tr.Commit()
+                End Using
+            End Using
+            Return Trim(Rhno)
+        Catch ex As Exception
+            Return ex.Message
+        End Try
+    End Function
+
+    ''' <summary>Saves the return of rental Rhno with the returned lines and closes it (RH_FLG 1, returned now); answers the bill number, the rental's number.</summary>
+    Public Function UPD_Rental(ByVal Xs1 As String, ByVal xs2 As String, ByVal Brcod As String, ByVal Rhid As Double, ByVal Rhno As String, ByVal Rhvn As Double,
+                               ByVal Locid As Double, ByVal Editdata As Integer, ByVal Wsname As String, ByVal Wpwd As String, ByVal sCons As String) As String
+        Using Cn As NpgsqlConnection = Connect(sCons)
+            Using Tr As NpgsqlTransaction = Cn.BeginTransaction()
+                Dim Id As Object = SaveRental(Cn, Xs1, xs2, Brcod, Rhid, Rhno, Locid, True)
+                Run(Cn, "update rentsalhead set rh_flg = 1, rh_rdt = localtimestamp(0), rh_billno = rh_no where rh_id = @id", "id", CLng(Id))
+                Tr.Commit()
+            End Using
+        End Using
+        Return Trim(Rhno)
+    End Function
+
+    ''' <summary>The rental of that number and branch, its columns under the CRH_ names ClassRentalFn reads, with the location's code and name.</summary>
+    Public Function fvGetRenthead(ByVal sC As String, ByVal No As String, ByVal Brcod As String, ByVal Wusr As String, ByVal Wpwd As String) As DataSet
+        Return GetDataSet(sC, "select rh_id as crh_id, rh_brcod as crh_brcod, rh_brid as crh_brid, rh_vn as crh_vn, rh_no as crh_no, rh_dt as crh_dt, rh_name as crh_name, " &
+            "rh_ad1 as crh_ad1, rh_ad2 as crh_ad2, rh_ad3 as crh_ad3, rh_mob as crh_mob, rh_flg as crh_flg, rh_adv as crh_adv, rh_typ as crh_typ, " &
+            "rh_duration as crh_duration, rh_rdt as crh_rdt, rh_locid as crh_locid, l_des as crh_locnm, l_no as crh_loccod, rh_accod as crh_accod, " &
+            "rh_acid as crh_acid, rh_tot as crh_tot, rh_taxamt as crh_taxamt, rh_billno as crh_billno " &
+            "from rentsalhead left join location on rh_locid = l_id where rh_no = @no and rh_brcod = @br", "no", Trim(No), "br", Trim(Brcod))
+    End Function
+
+    ''' <summary>The lines of rental Id (RD_* with the product's PM_NM, PM_UOM, PM_UN).</summary>
+    Public Function fvGetRentdet(ByVal sC As String, ByVal Id As Double, ByVal Brcod As String, ByVal Wusr As String, ByVal Wpwd As String) As DataSet
+        Return GetDataSet(sC, "select RD_SNO, RD_PMCOD, PM_NM, RD_QTY, PM_UOM, PM_UN, RD_RATE, RD_TOT, RD_STID, RD_PMID from rentsaldet left join promas on rd_pmcod = pm_cod " &
+            "where rd_hid = @id order by rd_sno", "id", CLng(Id))
+    End Function
+
+    ''' <summary>The branch's rentals not yet returned.</summary>
+    Public Function GetPENDINGRENTAL(ByVal TS As String, ByVal Brcod As String) As DataSet
+        Return GetDataSet(TS, "select RH_NO, RH_DT, RH_MOB, RH_NAME, RH_AD1, RH_AD2, RH_AD3, Rh_brcod, Rh_brid, Rh_id, Rh_vn from rentsalhead " &
+            "where coalesce(rh_flg, 0) = 0 and (@br = '' or rh_brcod = @br) order by rh_dt, rh_id", "br", Trim(Brcod))
     End Function
 End Class
 End Namespace
