@@ -267,7 +267,7 @@ Partial Public Class RentReturn
             .Item("Rh_brcod").Visible = False
             .Item("Rh_brid").Visible = False
             .Item("Rh_vn").Visible = False
-            .Item("Rh_AD3").Visible = False
+            .Item("RH_AD3").Visible = False
 
             Dim BtnCmdView As New DataGridViewButtonColumn
             ' Added after the bound columns, so it lands at index 11 when the query returns its 11
