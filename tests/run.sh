@@ -8,12 +8,15 @@ dotnet build AllaNia.sln -v q -clp:NoSummary -nologo || exit 1
 bash stubs/DBService/start.sh || exit 1
 pkgs=$(dotnet nuget locals global-packages -l | sed 's/^global-packages: //')
 export MONO_IOMAP=all
+# The program's regional settings: its code writes and reads dates as dd/MM/yyyy.
+export LANG=en_GB.UTF-8
 out=$(mktemp -d)
 rc=0
 # The runner goes beside the tests, so that Application.StartupPath is the folder with the program's files.
 vb=tests/AllaNia.Tests/bin/Debug/net48
 cp "$pkgs"/xunit.runner.console/2.9.3/tools/net48/* "$vb/"
 xvfb-run -a -s "-screen 0 1280x1024x24" mono "$vb/xunit.console.exe" "$vb/AllaNia.Tests.dll" -noappdomain -xml "$out/vb.xml" || rc=1
+[ -s "$out/vb.xml" ] || { echo "The VB test runner ended without results"; echo '<assembly failed="1" />' >"$out/vb.xml"; }
 for p in tests/*/*.csproj; do
   [ -e "$p" ] || continue
   n=$(basename "$p" .csproj)

@@ -15,9 +15,17 @@ Public NotInheritable Class Ui
     Public Shared ReadOnly Messages As New List(Of String)
     ''' <summary>When set, a modal window of the program is closed as soon as it shows.</summary>
     Public Shared CloseModalForms As Boolean
+    ''' <summary>When set, a message box asking Yes or No (or OK or Cancel) is answered Yes (OK).</summary>
+    Public Shared AnswerYes As Boolean
+    ''' <summary>When set, a Save dialog is answered with this file name.</summary>
+    Public Shared SaveAs As String
+    ''' <summary>Exceptions that WinForms routed to Application.ThreadException (a form's Load, say).</summary>
+    Public Shared ReadOnly Errors As New List(Of Exception)
 
     Private Shared Sub EnsureThread()
         If Marshal IsNot Nothing Then Return
+        Application.SetUnhandledExceptionMode(UnhandledExceptionMode.CatchException)
+        AddHandler Application.ThreadException, Sub(o, e) Errors.Add(e.Exception)
         Dim t As New Thread(Sub()
                                 Dim c As New Control()
                                 Dim h = c.Handle
@@ -41,7 +49,18 @@ Public NotInheritable Class Ui
                 SyncLock Messages
                     Messages.Add(CStr(fi?.GetValue(f)))
                 End SyncLock
+                Dim yes = f.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = "Yes" OrElse b.Text.Replace("&", "") = "OK")
+                If AnswerYes AndAlso yes IsNot Nothing Then
+                    yes.PerformClick()
+                    Exit For
+                End If
                 f.Close()
+                Exit For
+            ElseIf SaveAs IsNot Nothing AndAlso f.Modal AndAlso f.Controls.OfType(Of Button)().Any(Function(b) b.Text = "Save") Then
+                Dim name = f.Controls.OfType(Of ComboBox)().Last(Function(c) c.DropDownStyle <> ComboBoxStyle.DropDownList)
+                name.Text = SaveAs
+                SaveAs = Nothing
+                f.Controls.OfType(Of Button)().First(Function(b) b.Text = "Save").PerformClick()
                 Exit For
             ElseIf CloseModalForms AndAlso f.Modal Then
                 f.Close()

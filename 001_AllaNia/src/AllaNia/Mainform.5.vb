@@ -534,5 +534,20 @@ Partial Public Class Mainform
 
 
 
+
+
+
+
+
+
+
+
+
+
+
+
+
+
+
 End Class
 End Namespace
