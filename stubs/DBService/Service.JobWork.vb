@@ -7,7 +7,8 @@
 ' (JOBOUTWARD: fbAddTjobOUTWARD, fDGetTJOUTWARDVou, fvGetTjoboutward, fsUpdateJOBOUTWARD) and job
 ' production (JOBCONVERSION: fbAddTjobPRODUCION, fDGetTJPRODUCTIONVou, fvGetTjobPRODUCTION, fsUpdateJOBPRODUCTION);
 ' rentals (RentIssue, RentReturn through ClassRentalFn: Add_Rental, UPD_Rental, fvGetRenthead, fvGetRentdet,
-' GetPENDINGRENTAL).
+' GetPENDINGRENTAL) and the job issue (JOBISSUE through ClassBillingFn.UpdateJOBISSUE: fsUpdateJOBISSUE, the work of
+' UPD_JOBISSUE).
 Imports Npgsql
 
 Namespace allaNia.DBService
@@ -455,6 +456,81 @@ Partial Public Class DBService
     Public Function GetPENDINGRENTAL(ByVal TS As String, ByVal Brcod As String) As DataSet
         Return GetDataSet(TS, "select RH_NO, RH_DT, RH_MOB, RH_NAME, RH_AD1, RH_AD2, RH_AD3, Rh_brcod, Rh_brid, Rh_id, Rh_vn from rentsalhead " &
             "where coalesce(rh_flg, 0) = 0 and (@br = '' or rh_brcod = @br) order by rh_dt, rh_id", "br", Trim(Brcod))
+    End Function
+
+    ' ---- job issue ----
+
+    ''' <summary>
+    ''' Issues stock to job JobNo (JobId) of branch Brcod from the serialised ClassBilling Ts with
+    ''' the TRD_* lines of Orddet, as UPD_JOBISSUE does: the job's earlier issue (DCSALHEAD/DCSALDET
+    ''' under the job number) is given back to stock first, then each line (TRD_QTY packs of
+    ''' TRD_BUN) is taken from its stock row TRD_STID, or from the product's rows of the branch
+    ''' oldest first, moving ST_QTY into ST_DCQTY, and written as the job's issue lines. Answers
+    ''' the job number, or "Error" and the message (nothing is changed then).
+    ''' </summary>
+    Public Function fsUpdateJOBISSUE(ByRef Ts As String, ByVal sCons As String, ByVal DT As String, ByVal Usr As String, ByVal Decpos As Integer, ByVal Incl As Integer,
+                                     ByVal Orddet As String, ByVal wusr As String, ByVal wpwd As String) As String
+        Try
+            Dim X As New XmlData(Ts)
+            Dim Br As String = X.Text("Brcod")
+            Dim Job As String = X.Text("JobNo")
+            Dim JobId As Long = CLng(X.Num("JobId"))
+            If Job = "" Then Return "Error job number not given"
+            Using Cn As NpgsqlConnection = Connect(sCons)
+                Using Tr As NpgsqlTransaction = Cn.BeginTransaction()
+                    Run(Cn, "update stomas set st_qty = coalesce(st_qty, 0) + d.q, st_dcqty = coalesce(st_dcqty, 0) - d.q from (select sd_stid, sum(sd_qty) as q from dcsaldet " &
+                        "where sd_no = @no and sd_brcod = @br group by sd_stid) d where st_id = d.sd_stid", "no", Job, "br", Br)
+                    Run(Cn, "delete from dcsaldet where sd_no = @no and sd_brcod = @br", "no", Job, "br", Br)
+                    Run(Cn, "delete from dcsalhead where sh_no = @no and sh_brcod = @br", "no", Job, "br", Br)
+                    Dim Brid As Object = Scalar(Cn, "select br_id from brmas where br_cod = @br", "br", Br)
+                    Dim IssueDt As Object = JobDate(DT)
+                    Dim Shid As Object = Scalar(Cn, "insert into dcsalhead (sh_no, sh_brcod, sh_brid, sh_dt, sh_tc, sh_cucod, sh_cuid, sh_rc, sh_usr, sh_amt, sh_disamt, sh_tax, " &
+                        "sh_cess, sh_cess2, sh_rem, sh_jobid) values (@no, @br, @brid, @dt, 'JI', @cu, @cuid, @rc, @usr, @amt, @dis, @tax, @cess, @cess2, @rem, @jobid) returning sh_id",
+                        "no", Job, "br", Br, "brid", Brid, "dt", IssueDt, "cu", X.Text("Crcode"), "cuid", CLng(X.Num("Cuid")), "rc", X.Text("Rc"), "usr", Trim(Usr),
+                        "amt", X.Num("Tot"), "dis", X.Num("Tdisamt"), "tax", X.Num("Taxamt"), "cess", X.Num("Cess"), "cess2", X.Num("Cess2"), "rem", X.Text("Remark"), "jobid", JobId)
+                    Dim Sl As Integer = 0
+                    For Each L As XmlData In TableRows(Orddet)
+                        If L.Text("TRD_PC") = "" Then Continue For
+                        Dim Bun As Double = If(L.Num("TRD_BUN") = 0, 1, L.Num("TRD_BUN"))
+                        Dim Need As Double = L.Num("TRD_QTY") * Bun
+                        Dim Rows As New List(Of Object())
+                        Using Cmd As NpgsqlCommand = Command(Cn, "select st_id, coalesce(st_qty, 0), coalesce(st_un, 1) from stomas where st_cod = @pc and st_brcod = @br " &
+                                "and coalesce(st_qty, 0) > 0 and (@stid = 0 or st_id = @stid) order by case when st_id = @stid then 0 else 1 end, st_id",
+                                New Object() {"pc", L.Text("TRD_PC"), "br", Br, "stid", CInt(L.Num("TRD_STID"))})
+                            Using Rd As NpgsqlDataReader = Cmd.ExecuteReader()
+                                While Rd.Read()
+                                    Rows.Add(New Object() {Rd.GetInt32(0), Rd.GetDouble(1), Rd.GetDouble(2)})
+                                End While
+                            End Using
+                        End Using
+                        For Each S As Object() In Rows
+                            If Need <= 0 Then Exit For
+                            Dim Q As Double = Math.Min(Need, CDbl(S(1)))
+                            Need -= Q
+                            Sl += 1
+                            Run(Cn, "update stomas set st_qty = coalesce(st_qty, 0) - @q, st_dcqty = coalesce(st_dcqty, 0) + @q where st_id = @id", "q", Q, "id", S(0))
+                            Run(Cn, "insert into dcsaldet (sd_shid, sd_brcod, sd_brid, sd_tc, sd_no, sd_dt, sd_slno, sd_pc, sd_pmid, sd_pn, sd_des, sd_stid, sd_qty, sd_frq, sd_un, " &
+                                "sd_bun, sd_uom, sd_srt, sd_mrp, sd_retrate, sd_amt, sd_disper, sd_disamt, sd_stper, sd_taxamt, sd_cess, sd_cess2, sd_cessamt, sd_jobid) values " &
+                                "(@shid, @br, @brid, 'JI', @no, @dt, @sl, @pc, @pmid, @pn, @des, @stid, @qty, @frq, @un, @bun, @uom, @srt, @mrp, @ret, @amt, @disper, @disamt, " &
+                                "@stper, @taxamt, @cess, @cess2, @cessamt, @jobid)",
+                                "shid", Shid, "br", Br, "brid", Brid, "no", Job, "dt", IssueDt, "sl", Sl, "pc", L.Text("TRD_PC"), "pmid", CLng(L.Num("TRD_PMID")),
+                                "pn", L.Text("PM_NM"), "des", L.Text("TRD_DES"), "stid", CLng(S(0)), "qty", Q, "frq", L.Num("TRD_FRQ"), "un", CDbl(S(2)), "bun", Bun,
+                                "uom", L.Text("TRD_UOM"), "srt", L.Num("TRD_SRT") / Bun * CDbl(S(2)), "mrp", L.Num("TRD_MRP"), "ret", L.Num("TRD_ART"),
+                                "amt", L.Num("TRD_TOT") * Q / (L.Num("TRD_QTY") * Bun), "disper", L.Num("TRD_DIS"), "disamt", L.Num("TRD_DISAMT"), "stper", L.Num("TRD_TAX"),
+                                "taxamt", L.Num("TRD_TAXAMT"), "cess", L.Num("TRD_CESS"), "cess2", L.Num("TRD_CESS2"), "cessamt", L.Num("TRD_CESSAMT"), "jobid", JobId)
+                        Next
+                        If Need > 0.0000001 Then
+                            Tr.Rollback()
+                            Return "Error               Stock not available " & L.Text("TRD_PC") & " " & L.Text("PM_NM")
+                        End If
+                    Next
+                    Tr.Commit()
+                End Using
+            End Using
+            Return Job
+        Catch ex As Exception
+            Return "Error" & Space(25) & ex.Message
+        End Try
     End Function
 End Class
 End Namespace
