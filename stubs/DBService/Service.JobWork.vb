@@ -536,7 +536,7 @@ Partial Public Class DBService
     ''' <summary>The job issue of job Billno of the branch for its print (RPT_JOBISSUE's columns: the job, its party, each issue line in packs, the branch).</summary>
     Public Function fvRptJOBISSUE(ByVal sConnStr As String, ByVal Billno As String, ByVal Brcod As String, ByVal wusr As String, ByVal wpwd As String) As DataSet
         Return GetDataSet(sConnStr, "select JM_NO, JM_DT, JM_LPO, JM_ID, JM_DES, JM_BILLNO, JM_RATE, JM_BDT, AC_NM, JM_QTY, SD_PC, PM_BARCODE, SD_PN, PM_LLNM, SD_UOM, " &
-            "sd_qty / coalesce(nullif(sd_bun, 0), 1) as SD_QTY, SD_BUN as PACK, SD_SRT, SD_AMT, BR_NM from jobmas join dcsaldet on jm_id = sd_jobid " &
+            "SD_QTY / coalesce(nullif(SD_BUN, 0), 1) as SD_QTY, SD_BUN as PACK, SD_SRT, SD_AMT, BR_NM from jobmas join dcsaldet on jm_id = sd_jobid " &
             "join promas on sd_pmid = pm_id join acmas on jm_acid = ac_id join brmas on br_cod = @br where jm_no = @no and jm_brcod = @br order by jm_dt, jm_no, jm_id, sd_id",
             "no", Trim(Billno), "br", Trim(Brcod))
     End Function
