@@ -1,7 +1,11 @@
 ' Stand-in for the DBService web service: the web methods of the sales reports. The accounts' sales
 ' and sales return registers (AcSalesRegNew, AcSalesRetRegNew) read the sales ('02') and sales
 ' return ('07') vouchers in the ledger table of sql/accounts.vouchers.sql, with the accounts
-' (acmas, acaddress) of sql/accounts.sql.
+' (acmas, acaddress) of sql/accounts.sql. The inventory sales reports are given the inventory
+' catalog (m_InvConstring); the sales bills (salhead/saldet), delivery notes (dcsalhead/dcsaldet),
+' products (promas) and reps (repmas) are in the accounts catalog of the same year, which the
+' master's yearmas names. A line's sales value is sd_amt - sd_disamt; its cost is sd_lcost (the
+' rate per pm_un) on its quantity with the free quantity; a bill's net is that of its print.
 Imports Npgsql
 
 Namespace allaNia.DBService
@@ -59,6 +63,97 @@ Partial Public Class DBService
 
     Public Function fvGetRptACSalesRETREGCR(ByVal SC As String, ByVal VN As Double, ByVal VTYP As String) As DataSet
         Return RegParty(SC, VN, VTYP, "2")
+    End Function
+
+    ''' <summary>The accounts catalog of the year whose inventory catalog Scon names (yearmas.i_data).</summary>
+    Private Function SalesCon(ByVal Scon As String) As String
+        Dim Inv As String = CatalogOf(Scon)
+        Using Cn As NpgsqlConnection = Connect("Initial Catalog=ALLANIAMAS")
+            Dim Ac As Object = Scalar(Cn, "select yr_database from yearmas where i_data = @inv and coalesce(yr_database, '') <> '' limit 1", "inv", Inv)
+            If Ac Is Nothing OrElse IsDBNull(Ac) Then Return Scon
+            Return "Initial Catalog=" & Trim(CStr(Ac))
+        End Using
+    End Function
+
+    ' The bills of the period and branch (@f, @t, @bc '' every branch), with their lines.
+    Private Const SalesBills As String = "from salhead h where h.sh_dt >= @f and h.sh_dt < @t and (@bc = '' or h.sh_brcod = @bc) "
+    Private Const SalesNet As String = "(coalesce(h.sh_amt, 0) - coalesce(h.sh_disamt, 0) + coalesce(h.sh_tax, 0) + coalesce(h.sh_cess, 0) + coalesce(h.sh_coi, 0))"
+    Private Const LineValue As String = "(coalesce(d.sd_amt, 0) - coalesce(d.sd_disamt, 0))"
+    Private Const LineCost As String = "(coalesce(d.sd_lcost, 0) * (coalesce(d.sd_qty, 0) + coalesce(d.sd_frq, 0)) / coalesce(nullif(d.sd_un, 0), 1))"
+
+    ''' <summary>The sales lines of the period for the GP reports, by bill (SH_ID) in date and bill order.</summary>
+    Private Function GpLines(ByVal Scon As String, ByVal Dtfr As String, ByVal Dtto As String, ByVal Brcod As String) As DataSet
+        Return GetDataSet(SalesCon(Scon), "select h.sh_id as ""SH_ID"", h.sh_no as ""SH_NO"", h.sh_dt as ""SH_DT"", h.sh_name as ""SH_NAME"", h.sh_rc as ""SH_RC"", " &
+            "coalesce(r.rm_nm, '') as ""RM_NM"", d.sd_dt as ""SD_DT"", coalesce(p.pm_nm, d.sd_pn) as pm_nm, d.sd_qty, d.sd_bun, d.sd_uom, " &
+            LineValue & " as sd_amt, " & LineCost & " as sd_lcost " &
+            "from salhead h join saldet d on d.sd_shid = h.sh_id left join promas p on p.pm_id = d.sd_pmid left join repmas r on r.rm_cod = h.sh_rc " &
+            "where h.sh_dt >= @f and h.sh_dt < @t and (@bc = '' or h.sh_brcod = @bc) order by h.sh_dt, h.sh_id, d.sd_slno",
+            "f", StmDate(Dtfr), "t", StmDate(Dtto).AddDays(1), "bc", Trim(Brcod))
+    End Function
+
+    Public Function fvGetBillGp(ByVal Scon As String, ByVal Dtfr As String, ByVal Dtto As String, ByVal Brcod As String, ByVal Wusr As String, ByVal wpwd As String) As DataSet
+        Return GpLines(Scon, Dtfr, Dtto, Brcod)
+    End Function
+
+    Public Function fvGetBILLIWSEGP(ByVal Scon As String, ByVal Dtfr As String, ByVal Dtto As String, ByVal Brcod As String, ByVal Opt As Integer, ByVal wusr As String, ByVal wpwd As String) As DataSet
+        Return GpLines(Scon, Dtfr, Dtto, Brcod)
+    End Function
+
+    ''' <summary>Customer Wise Sales: one row per bill, by party and date (Id opens the bill's lines).</summary>
+    Public Function fvGetCussales(ByVal Scon As String, ByVal Dtfr As String, ByVal Dtto As String, ByVal Brcod As String, ByVal Wusr As String, ByVal wpwd As String) As DataSet
+        Return GetDataSet(SalesCon(Scon), "select h.sh_id as ""Id"", h.sh_no as ""BillNo"", to_char(h.sh_dt, 'DD/MM/YYYY') as ""Date"", " &
+            "coalesce(nullif(h.sh_name, ''), h.sh_cucod) as ""Party"", coalesce(h.sh_amt, 0) as ""Amount"", coalesce(h.sh_disamt, 0) as ""Discount"", " &
+            "coalesce(h.sh_tax, 0) + coalesce(h.sh_cess, 0) as ""Tax"", coalesce(h.sh_coi, 0) as ""OtherAmount"", coalesce(h.sh_offerdis, 0) as ""CashDiscount"", " &
+            SalesNet & " as ""Net"", h.sh_ordno as ""LPO"", to_char(h.sh_orddt, 'DD/MM/YYYY') as ""LpoDate"" " & SalesBills &
+            "order by 4, h.sh_dt, h.sh_id",
+            "f", StmDate(Dtfr), "t", StmDate(Dtto).AddDays(1), "bc", Trim(Brcod))
+    End Function
+
+    ''' <summary>The lines of sales bill iD (Billwise Sales, Customer Wise Sales, Cancelled Bills).</summary>
+    Public Function fvGetSalregdet(ByVal Scon As String, ByVal iD As Double, ByVal brcod As String, ByVal Usr As String, ByVal Pwd As String) As DataSet
+        Return GetDataSet(SalesCon(Scon), "select d.sd_pc as ""Code"", d.sd_pn as ""Product"", d.sd_qty / coalesce(nullif(d.sd_bun, 0), 1) as ""Qty"", " &
+            "d.sd_frq / coalesce(nullif(d.sd_bun, 0), 1) as ""Free"", d.sd_bun as ""Pack"", d.sd_srt as ""Rate"", coalesce(d.sd_amt, 0) as ""Amount"", " &
+            "coalesce(d.sd_disamt, 0) as ""Discount"", coalesce(d.sd_taxamt, 0) + coalesce(d.sd_cessamt, 0) as ""Tax"", " &
+            LineValue & " + coalesce(d.sd_taxamt, 0) + coalesce(d.sd_cessamt, 0) as ""Net"" from saldet d where d.sd_shid = @id order by d.sd_slno",
+            "id", CLng(iD))
+    End Function
+
+    ''' <summary>Sales Man wise Sales (its printed layout, selected on Sh_RC): the bills by rep and date.</summary>
+    Public Function fvGetRepsales(ByVal Scon As String, ByVal Dtfr As String, ByVal Dtto As String, ByVal Brcod As String, ByVal Wusr As String, ByVal wpwd As String) As DataSet
+        Return GetDataSet(SalesCon(Scon), "select h.sh_rc as ""Sh_RC"", coalesce(r.rm_nm, '') as ""RM_NM"", h.sh_no as ""SH_NO"", to_char(h.sh_dt, 'DD/MM/YYYY') as ""SH_DT"", " &
+            "h.sh_name as ""SH_NAME"", coalesce(h.sh_amt, 0) as ""Amount"", coalesce(h.sh_disamt, 0) as ""Discount"", coalesce(h.sh_tax, 0) + coalesce(h.sh_cess, 0) as ""Tax"", " &
+            SalesNet & " as ""Net"" from salhead h left join repmas r on r.rm_cod = h.sh_rc " &
+            "where h.sh_dt >= @f and h.sh_dt < @t and (@bc = '' or h.sh_brcod = @bc) order by h.sh_rc, h.sh_dt, h.sh_id",
+            "f", StmDate(Dtfr), "t", StmDate(Dtto).AddDays(1), "bc", Trim(Brcod))
+    End Function
+
+    ''' <summary>Monthwise Sales: per month of the period, the bills of rep Repcod and customer Cucod ("" every one).</summary>
+    Public Function fvGetMonthsales(ByVal Scon As String, ByVal Dtfr As String, ByVal Dtto As String, ByVal Brcod As String, ByVal Repcod As String, ByVal Cucod As String, ByVal Wusr As String, ByVal wpwd As String) As DataSet
+        Return GetDataSet(SalesCon(Scon), "select to_char(date_trunc('month', h.sh_dt), 'Mon-YYYY') as ""Month"", count(*) as ""Bills"", " &
+            "sum(coalesce(h.sh_amt, 0)) as ""Amount"", sum(coalesce(h.sh_disamt, 0)) as ""Discount"", sum(coalesce(h.sh_tax, 0) + coalesce(h.sh_cess, 0)) as ""Tax"", " &
+            "sum(" & SalesNet & ") as ""Net"" " & SalesBills & "and (@rc = '' or h.sh_rc = @rc) and (@cu = '' or h.sh_cucod = @cu) " &
+            "group by date_trunc('month', h.sh_dt) order by date_trunc('month', h.sh_dt)",
+            "f", StmDate(Dtfr), "t", StmDate(Dtto).AddDays(1), "bc", Trim(Brcod), "rc", Trim(Repcod), "cu", Trim(Cucod))
+    End Function
+
+    ''' <summary>Rep Wise Customer Wise Product Wise Sales: per rep, customer and product, ordered so.</summary>
+    Public Function fvGetREPCusPROsales(ByVal Scon As String, ByVal Dtfr As String, ByVal Dtto As String, ByVal Brcod As String, ByVal Rep As String, ByVal Wusr As String, ByVal wpwd As String) As DataSet
+        Return GetDataSet(SalesCon(Scon), "select coalesce(h.sh_rc, '') as rm_cod, coalesce(max(r.rm_nm), '') as rm_nm, coalesce(h.sh_cucod, '') as ac_cod, " &
+            "coalesce(max(a.ac_nm), max(h.sh_name)) as ac_nm, d.sd_pn, sum(d.sd_qty) as sd_qty, max(coalesce(nullif(p.pm_un, 0), 1)) as pm_un, max(p.pm_uom) as pm_uom, " &
+            "sum(coalesce(d.sd_amt, 0)) as sd_amt, sum(coalesce(d.sd_disamt, 0)) as sd_disamt " &
+            "from salhead h join saldet d on d.sd_shid = h.sh_id left join promas p on p.pm_id = d.sd_pmid left join repmas r on r.rm_cod = h.sh_rc " &
+            "left join acmas a on a.ac_cod = h.sh_cucod where h.sh_dt >= @f and h.sh_dt < @t and (@bc = '' or h.sh_brcod = @bc) and (@rc = '' or h.sh_rc = @rc) " &
+            "group by coalesce(h.sh_rc, ''), coalesce(h.sh_cucod, ''), d.sd_pn order by 1, 3, 5",
+            "f", StmDate(Dtfr), "t", StmDate(Dtto).AddDays(1), "bc", Trim(Brcod), "rc", Trim(Rep))
+    End Function
+
+    ''' <summary>Pending DC: the delivery notes of the period not yet invoiced (sh_conflg 0).</summary>
+    Public Function fvGetDCPENDING(ByVal Scon As String, ByVal Dtfr As String, ByVal Dtto As String, ByVal Brcod As String, ByVal Wsname As String, ByVal WsPwd As String) As DataSet
+        Return GetDataSet(SalesCon(Scon), "select h.sh_id as ""Id"", h.sh_no as ""DcNo"", to_char(h.sh_dt, 'DD/MM/YYYY') as ""Date"", " &
+            "coalesce(nullif(h.sh_name, ''), h.sh_cucod) as ""Party"", coalesce(h.sh_amt, 0) as ""Amount"", coalesce(h.sh_disamt, 0) as ""Discount"", " &
+            "coalesce(h.sh_tax, 0) + coalesce(h.sh_cess, 0) as ""Tax"", " & SalesNet & " as ""Net"" " &
+            "from dcsalhead h where h.sh_dt >= @f and h.sh_dt < @t and (@bc = '' or h.sh_brcod = @bc) and coalesce(h.sh_conflg, 0) = 0 order by h.sh_dt, h.sh_id",
+            "f", StmDate(Dtfr), "t", StmDate(Dtto).AddDays(1), "bc", Trim(Brcod))
     End Function
 End Class
 End Namespace
