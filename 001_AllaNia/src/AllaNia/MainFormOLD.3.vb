@@ -292,6 +292,47 @@ Partial Public Class MainFormOLD
         Return False
     End Function
 
+    ''' <summary>
+    ''' Items are dispatched by their Name, not their Text, so the rights matching by Text and this
+    ''' dispatch can drift apart independently. Each click creates a new window instance, even if
+    ''' one is already open.
+    ''' </summary>
+    Private Sub FileMenu_DropDownItemClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs) Handles FileMenu.DropDownItemClicked
+
+        If e.ClickedItem.Name = "Currency_Master" Then
+            Dim CurrMas As New CurrencyMas
+            CurrMas.MdiParent = Me
+            CurrMas.Show()
+        ElseIf e.ClickedItem.Name = "Group_Master" Then
+            Dim GrpMas As New GroupMaster
+            GrpMas.MdiParent = Me
+            GrpMas.Show()
+        ElseIf e.ClickedItem.Name = "Profit_Centre" Then
+            Dim proCenter As New ProfitCentre
+            proCenter.MdiParent = Me
+            proCenter.Show()
+        ElseIf e.ClickedItem.Name = "Branch_Master" Then
+            Dim BranchMas As New BranchMasterOLD
+            BranchMas.MdiParent = Me
+            BranchMas.Show()
+        ElseIf e.ClickedItem.Name = "Settings" Then
+            Dim Setting As New Settings
+            Setting.MdiParent = Me
+            Setting.Show()
+        ElseIf e.ClickedItem.Name = "Narration_Master" Then
+            Dim NarrationMas As New NarrationMaster
+            NarrationMas.MdiParent = Me
+            NarrationMas.Show()
+        ElseIf e.ClickedItem.Name = "User_Admin" Then
+            Dim UserMas As New UserMas
+            UserMas.MdiParent = Me
+            UserMas.Show()
+        ElseIf e.ClickedItem.Name = "Exit" Then
+            End
+        Else
+        End If
+    End Sub
+
 End Class
 End Namespace
 #Enable Warning IDE1006 ' Naming Styles

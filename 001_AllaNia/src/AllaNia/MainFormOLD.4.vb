@@ -291,5 +291,239 @@ Partial Public Class MainFormOLD
 
 
 
+    ''' <summary>
+    ''' Branches match e.ClickedItem.Name against each item's designer Name as a string. Renaming an
+    ''' item in the designer stops its window opening with no error. A name with no branch does
+    ''' nothing.
+    ''' </summary>
+    Private Sub TrnMenu_DropDownItemClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs) Handles TrnMenu.DropDownItemClicked
+        'vouchers
+        If e.ClickedItem.Name = "Branchwise_Journal_Voucher_MDR" Then
+            ' A voucher window opens only when ChkForm_Loaded returns False for the key passed.
+            ' Otherwise the click does nothing.
+            If ChkForm_Loaded("DRNote") = False Then
+                Dim M As New BRanchJvDebitVoucher
+                ' The right flag is set before Show. Show raises the form's Load, so code running
+                ' there already sees True. Nothing here resets the flag when the window closes.
+                m_RvRight = True
+                ' MdiParent is set before Show so the window appears inside the main window from
+                ' the start. Setting it requires this form to be an MDI container, else
+                ' ArgumentException.
+                M.MdiParent = Me
+                M.Show()
+            End If
+        ElseIf e.ClickedItem.Name = "Credit_Note" Then
+            If ChkForm_Loaded("DRNote") = False Then
+                Dim lform As New CRNote
+                m_RvRight = True
+                lform.MdiParent = Me
+                lform.Show()
+            End If
+        ElseIf e.ClickedItem.Name = "Debit_Note" Then
+            If ChkForm_Loaded("DRNote") = False Then
+                Dim lform As New DRNote
+                m_RvRight = True
+                lform.MdiParent = Me
+                lform.Show()
+            End If
+        ElseIf e.ClickedItem.Name = "Branchwise_Journal_Voucher_MCR" Then
+            If ChkForm_Loaded("BRJournalvoucher") = False Then
+                Dim M As New BRJvouCedit
+                m_RvRight = True
+                M.MdiParent = Me
+                M.Show()
+            End If
+        ElseIf e.ClickedItem.Name = "Branchwise_Receipt_Voucher" Then
+            If ChkForm_Loaded("BRReceiptvoucher") = False Then
+                Dim M As New BRReceiptvoucher
+                m_RvRight = True
+                M.MdiParent = Me
+                M.Show()
+            End If
+        ElseIf e.ClickedItem.Name = "Branchwise_Payment_Voucher" Then
+            If ChkForm_Loaded("BRPaymentvoucher") = False Then
+                Dim M As New BRPaymentvoucher
+                m_PvRight = True
+                M.MdiParent = Me
+                M.Show()
+            End If
+        ElseIf e.ClickedItem.Name = "Closing_Stock_Entry" Then
+            ' Closing stock, cheque clearing and opening voucher windows set no right flag, unlike
+            ' the other voucher branches.
+            If ChkForm_Loaded("ClosingVoucher") = False Then
+                Dim M As New ClosingVoucher
+                M.MdiParent = Me
+                M.Show()
+            End If
+        ElseIf e.ClickedItem.Name = "Cheque_Clearing_Entry" Then
+            If ChkForm_Loaded("ChequeReal") = False Then
+                Dim M As New ChequeReal
+                M.MdiParent = Me
+                M.Show()
+            End If
+        ElseIf e.ClickedItem.Name = "Receipt_Voucher" Then
+            If ChkForm_Loaded("ReceiptVoucher") = False Then
+                Dim M As New ReceiptVoucher
+                m_RvRight = True
+                M.MdiParent = Me
+                M.Show()
+            End If
+        ElseIf e.ClickedItem.Name = "Sales_Return" Then
+            If ChkForm_Loaded("SalesReturnvoucher") = False Then
+                Dim M As New SalesReturnvoucher
+                m_SrRight = True
+                M.MdiParent = Me
+                M.Show()
+            End If
+        ElseIf e.ClickedItem.Name = "Purchase_Return" Then
+            If ChkForm_Loaded("PurchaseReturnvoucher") = False Then
+                ' Here the flag is set even before the form is constructed, so the constructor
+                ' also sees True.
+                m_PrRight = True
+                Dim M As New PurchaseReturnvoucher
+                M.MdiParent = Me
+                M.Show()
+            End If
+        ElseIf e.ClickedItem.Name = "Payment_Voucher" Then
+            If ChkForm_Loaded("Paymentvoucher") = False Then
+                Dim M As New Paymentvoucher
+                m_PvRight = True
+                M.MdiParent = Me
+                M.Show()
+            End If
+        ElseIf e.ClickedItem.Name = "Journal_Voucher" Then
+            If ChkForm_Loaded("Journalvoucher") = False Then
+                Dim M As New Journalvoucher
+                m_JvRight = True
+                M.MdiParent = Me
+                M.Show()
+            End If
+        ElseIf e.ClickedItem.Name = "Purchase_Voucher" Then
+            If ChkForm_Loaded("Purchasevoucher") = False Then
+                Dim M As New Purchasevoucher
+                m_PuRight = True
+                M.MdiParent = Me
+                M.Show()
+            End If
+        ElseIf e.ClickedItem.Name = "Sales_Voucher" Then
+            If ChkForm_Loaded("Salesvoucher") = False Then
+                Dim M As New Salesvoucher
+                m_SvRight = True
+                M.MdiParent = Me
+                M.Show()
+            End If
+        ElseIf e.ClickedItem.Name = "Opening_Voucher" Then
+            If ChkForm_Loaded("Opvoucher") = False Then
+                Dim M As New Opvoucher
+                M.MdiParent = Me
+                M.Show()
+            Else
+            End If
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Report windows have no loaded check, so each click opens another instance of the same
+    ''' report.
+    ''' </summary>
+    Private Sub ViewMenu_DropDownItemClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs) Handles ViewMenu.DropDownItemClicked
+        '///////////////////////////////////////REPORTS ///////////////////////////////////
+        If e.ClickedItem.Name = "Interest_Statement" Then
+            Dim M As New IntSta
+            M.MdiParent = Me
+            M.Show()
+        ElseIf e.ClickedItem.Name = "Account_Extract" Then
+            Dim M As New Extract
+            M.MdiParent = Me
+            M.Show()
+        ElseIf e.ClickedItem.Name = "AcPurchase_Return_Register" Then
+            Dim M As New AcPretRegNew
+            M.MdiParent = Me
+            M.Show()
+        ElseIf e.ClickedItem.Name = "Narration_Ledger" Then
+            Dim M As New NarLedger
+            M.MdiParent = Me
+            M.Show()
+        ElseIf e.ClickedItem.Name = "Ac_Purchase_Register" Then
+            Dim M As New AcPurRegNew
+            M.MdiParent = Me
+            M.Show()
+        ElseIf e.ClickedItem.Name = "AcSales_Return_Register" Then
+            Dim M As New AcSalesRetRegNew
+            M.MdiParent = Me
+            M.Show()
+        ElseIf e.ClickedItem.Name = "AcSales_Register" Then
+            Dim M As New AcSalesRegNew
+            M.MdiParent = Me
+            M.Show()
+        ElseIf e.ClickedItem.Name = "Interest_Calculation" Then
+            Dim M As New IntcalNew
+            M.MdiParent = Me
+            M.Show()
+        ElseIf e.ClickedItem.Name = "Transaction_List" Then
+            Dim M As New TrnListNew
+            M.MdiParent = Me
+            M.Show()
+        ElseIf e.ClickedItem.Name = "Schedules" Then
+            Dim M As New SCHNew
+            M.MdiParent = Me
+            M.Show()
+        ElseIf e.ClickedItem.Name = "Account_Master_List" Then
+            Dim M As New Aclist
+            M.MdiParent = Me
+            M.Show()
+        ElseIf e.ClickedItem.Name = "Cash_Flow" Then
+            Dim M As New CashFlowNew
+            M.MdiParent = Me
+            M.Show()
+        ElseIf e.ClickedItem.Name = "Fund_Flow" Then
+            Dim M As New Fundflow
+            M.MdiParent = Me
+            M.Show()
+        ElseIf e.ClickedItem.Name = "Branchwise_Trial_Balance" Then
+            Dim M As New BRBALNEW
+            M.MdiParent = Me
+            M.Show()
+        ElseIf e.ClickedItem.Name = "Bank_Reconciliation_Report" Then
+            Dim M As New BRSNew
+            M.MdiParent = Me
+            M.Show()
+        ElseIf e.ClickedItem.Name = "Day_Book" Then
+            Dim M As New DaybookNew
+            M.MdiParent = Me
+            M.Show()
+        ElseIf e.ClickedItem.Name = "Balance_Sheet" Then
+            Dim M As New BsheetNew
+            M.MdiParent = Me
+            M.Show()
+        ElseIf e.ClickedItem.Name = "Profit_And_Loss_Account" Then
+            Dim M As New PNLNew
+            M.MdiParent = Me
+            M.Show()
+        ElseIf e.ClickedItem.Name = "Ledger" Then
+            Dim M As New LedgerNew
+            M.MdiParent = Me
+            M.Show()
+        ElseIf e.ClickedItem.Name = "Trial_Balance" Then
+            Dim M As New TBNew
+            M.MdiParent = Me
+            M.Show()
+        End If
+    End Sub
+
+    Private Sub ReorderingToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReorderingToolStripMenuItem.Click
+        Dim M As New Indent
+        ' DirectCast to the base types means MdiParent and Show bind to Form and Control. Any
+        ' member of the same name that Indent declares with Shadows is bypassed.
+        DirectCast(M, System.Windows.Forms.Form).MdiParent = Me
+        DirectCast(M, System.Windows.Forms.Control).Show()
+    End Sub
+
+    Private Sub LPOToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LPO.Click
+        Dim M As New LPONEW
+        M.MdiParent = Me
+        M.Show()
+    End Sub
+
 End Class
 End Namespace

@@ -341,5 +341,27 @@ Partial Public Class MainFormOLD
         New_Agewise_outstanding.Show()
     End Sub
 
+    Private Sub JobToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles JobToolStripMenuItem.Click
+        Dim job As New JobStockStatement
+        job.MdiParent = Me
+        job.Show()
+    End Sub
+
+    ''' <summary>
+    ''' Branch-wise stock and the stock ledger open independently. No data is passed from the menu,
+    ''' so each form must gather its own filters.
+    ''' </summary>
+    Private Sub Brstock_Click(sender As Object, e As EventArgs) Handles Brstock.Click
+        Dim n As New BranchwiseStock()
+        n.MdiParent = Me
+        n.Show()
+    End Sub
+
+    Private Sub StkLed_Click(sender As Object, e As EventArgs) Handles StkLed.Click
+        Dim n As New StockLedger()
+        n.MdiParent = Me
+        n.Show()
+    End Sub
+
 End Class
 End Namespace

@@ -869,5 +869,37 @@ Partial Public Class Mainform
 
 
 
+    Private Sub StockLedgerToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StockLedgerToolStripMenuItem.Click
+        Dim form As New StockLedger
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    Private Sub BranchWiseStockToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BranchWiseStockToolStripMenuItem.Click
+        Dim form As New BranchwiseStock
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    Private Sub ExpiryListToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExpiryListToolStripMenuItem.Click
+        Dim form As New ExpList
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    Private Sub LPOToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LPOToolStripMenuItem.Click
+        ' The LPO menu opens LPONEW.
+        Dim form As New LPONEW
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    Private Sub BranchIndentToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BranchIndentToolStripMenuItem.Click
+        ' Branch indent opens the Indent form.
+        Dim form As New Indent
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
 End Class
 End Namespace

@@ -582,5 +582,53 @@ Partial Public Class Mainform
         ds.Show()
     End Sub
 
+    Private Sub JobStockStatementToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles JobStockStatementToolStripMenuItem.Click
+        Dim j As New JobStockStatement
+        j.MdiParent = Me
+        j.Show()
+    End Sub
+
+    Private Sub StockAdjustmentReportToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StockAdjustmentReportToolStripMenuItem.Click
+        Dim ds As New StkAdjListNew
+        ds.MdiParent = Me
+        ds.Show()
+    End Sub
+
+    Private Sub BatchwiseStockStatementToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BatchwiseStockStatementToolStripMenuItem.Click
+        Dim ds As New BatchstockNew
+        ds.MdiParent = Me
+        ds.Show()
+    End Sub
+
+    Private Sub BranchWiseStockToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BranchWiseStockToolStripMenuItem1.Click
+        Dim ds As New BranchwiseStock
+        ds.MdiParent = Me
+        ds.Show()
+    End Sub
+
+    Private Sub IndentReportToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles IndentReportToolStripMenuItem.Click
+        Dim s As New IndentReport
+        s.MdiParent = Me
+        s.Show()
+    End Sub
+
+    Private Sub IndentDel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles IndentDel.Click
+        Dim s As New IndentDeletion
+        s.MdiParent = Me
+        s.Show()
+    End Sub
+
+    Private Sub ReToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReToolStripMenuItem.Click
+        Dim f As New RFP
+        f.MdiParent = Me
+        f.Show()
+    End Sub
+
+    Private Sub JobIssueToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles JobIssueToolStripMenuItem.Click
+        Dim JI As New JOBISSUE
+        JI.MdiParent = Me
+        JI.Show()
+    End Sub
+
 End Class
 End Namespace

@@ -250,30 +250,9 @@ Partial Public Class Mainform
         form.Show()
     End Sub
 
-    ' from Mainform.4.vb: StockLedger
-    Private Sub StockLedgerToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StockLedgerToolStripMenuItem.Click
-        Dim form As New StockLedger
-        form.MdiParent = Me
-        form.Show()
-    End Sub
-
     ' from Mainform.4.vb: ComboLedger
     Private Sub ComboLedgerToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboLedgerToolStripMenuItem.Click
         Dim form As New ComboLedger
-        form.MdiParent = Me
-        form.Show()
-    End Sub
-
-    ' from Mainform.4.vb: BranchwiseStock
-    Private Sub BranchWiseStockToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BranchWiseStockToolStripMenuItem.Click
-        Dim form As New BranchwiseStock
-        form.MdiParent = Me
-        form.Show()
-    End Sub
-
-    ' from Mainform.4.vb: ExpList
-    Private Sub ExpiryListToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExpiryListToolStripMenuItem.Click
-        Dim form As New ExpList
         form.MdiParent = Me
         form.Show()
     End Sub
@@ -337,13 +316,6 @@ Partial Public Class Mainform
         m.Show()
     End Sub
 
-    ' from Mainform.5.vb: JobStockStatement
-    Private Sub JobStockStatementToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles JobStockStatementToolStripMenuItem.Click
-        Dim j As New JobStockStatement
-        j.MdiParent = Me
-        j.Show()
-    End Sub
-
     ' from Mainform.5.vb: QuotDetReg
     Private Sub QtnDetReg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles QtnDetReg.Click
         Dim q As New QuotDetReg
@@ -385,27 +357,6 @@ Partial Public Class Mainform
         Dim x As New SalesFlash
         x.MdiParent = Me
         x.Show()
-    End Sub
-
-    ' from Mainform.5.vb: StkAdjListNew
-    Private Sub StockAdjustmentReportToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StockAdjustmentReportToolStripMenuItem.Click
-        Dim ds As New StkAdjListNew
-        ds.MdiParent = Me
-        ds.Show()
-    End Sub
-
-    ' from Mainform.5.vb: BatchstockNew
-    Private Sub BatchwiseStockStatementToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BatchwiseStockStatementToolStripMenuItem.Click
-        Dim ds As New BatchstockNew
-        ds.MdiParent = Me
-        ds.Show()
-    End Sub
-
-    ' from Mainform.5.vb: BranchwiseStock
-    Private Sub BranchWiseStockToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BranchWiseStockToolStripMenuItem1.Click
-        Dim ds As New BranchwiseStock
-        ds.MdiParent = Me
-        ds.Show()
     End Sub
 
     ' from Mainform.5.vb: PendPuOrd
@@ -450,20 +401,6 @@ Partial Public Class Mainform
         s.Show()
     End Sub
 
-    ' from Mainform.5.vb: IndentReport
-    Private Sub IndentReportToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles IndentReportToolStripMenuItem.Click
-        Dim s As New IndentReport
-        s.MdiParent = Me
-        s.Show()
-    End Sub
-
-    ' from Mainform.5.vb: IndentDeletion
-    Private Sub IndentDel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles IndentDel.Click
-        Dim s As New IndentDeletion
-        s.MdiParent = Me
-        s.Show()
-    End Sub
-
     ' from Mainform.5.vb: GlobalStock
     Private Sub FirmwiseStock_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FirmwiseStock.Click
         Dim frmGS As New GlobalStock
@@ -504,36 +441,6 @@ Partial Public Class Mainform
         Dim C As New Redeem
         C.MdiParent = Me
         C.Show()
-    End Sub
-
-    ' from Mainform.4.vb: LPONEW
-    Private Sub LPOToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LPOToolStripMenuItem.Click
-        ' The LPO menu opens LPONEW.
-        Dim form As New LPONEW
-        form.MdiParent = Me
-        form.Show()
-    End Sub
-
-    ' from Mainform.4.vb: Indent
-    Private Sub BranchIndentToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BranchIndentToolStripMenuItem.Click
-        ' Branch indent opens the Indent form.
-        Dim form As New Indent
-        form.MdiParent = Me
-        form.Show()
-    End Sub
-
-    ' from Mainform.5.vb: RFP
-    Private Sub ReToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReToolStripMenuItem.Click
-        Dim f As New RFP
-        f.MdiParent = Me
-        f.Show()
-    End Sub
-
-    ' from Mainform.5.vb: JOBISSUE
-    Private Sub JobIssueToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles JobIssueToolStripMenuItem.Click
-        Dim JI As New JOBISSUE
-        JI.MdiParent = Me
-        JI.Show()
     End Sub
 
 End Class
