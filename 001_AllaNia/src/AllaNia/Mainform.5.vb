@@ -549,5 +549,86 @@ Partial Public Class Mainform
 
 
 
+    Private Sub GSTR1HSNToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GSTR1HSNToolStripMenuItem.Click
+        Dim ds As New GSTR1HSNNEW
+        ds.MdiParent = Me
+        ds.Show()
+    End Sub
+
+    Private Sub Einv_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Einv.Click
+        Dim frm1 As New EINVUpload
+        frm1.MdiParent = Me
+        frm1.Show()
+    End Sub
+
+
+
+    Private Sub POSBillingToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles POSBillingToolStripMenuItem.Click
+        Dim frm1 As New POSNEW
+        frm1.MdiParent = Me
+        frm1.Show()
+    End Sub
+
+    Private Sub GSTR1B2BToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GSTR1B2BToolStripMenuItem.Click
+        Dim ds As New GSTR1B2B
+        ds.MdiParent = Me
+        ds.Show()
+
+    End Sub
+
+    Private Sub GSTR1B2CSToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GSTR1B2CSToolStripMenuItem.Click
+        Dim ds As New GSTR1B2CS
+        ds.MdiParent = Me
+        ds.Show()
+    End Sub
+
+    Private Sub JobStockStatementToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles JobStockStatementToolStripMenuItem.Click
+        Dim j As New JobStockStatement
+        j.MdiParent = Me
+        j.Show()
+    End Sub
+
+    Private Sub StockAdjustmentReportToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StockAdjustmentReportToolStripMenuItem.Click
+        Dim ds As New StkAdjListNew
+        ds.MdiParent = Me
+        ds.Show()
+    End Sub
+
+    Private Sub BatchwiseStockStatementToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BatchwiseStockStatementToolStripMenuItem.Click
+        Dim ds As New BatchstockNew
+        ds.MdiParent = Me
+        ds.Show()
+    End Sub
+
+    Private Sub BranchWiseStockToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BranchWiseStockToolStripMenuItem1.Click
+        Dim ds As New BranchwiseStock
+        ds.MdiParent = Me
+        ds.Show()
+    End Sub
+
+    Private Sub IndentReportToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles IndentReportToolStripMenuItem.Click
+        Dim s As New IndentReport
+        s.MdiParent = Me
+        s.Show()
+    End Sub
+
+    Private Sub IndentDel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles IndentDel.Click
+        Dim s As New IndentDeletion
+        s.MdiParent = Me
+        s.Show()
+    End Sub
+
+    Private Sub ReToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReToolStripMenuItem.Click
+        Dim f As New RFP
+        f.MdiParent = Me
+        f.Show()
+    End Sub
+
+    Private Sub JobIssueToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles JobIssueToolStripMenuItem.Click
+        Dim JI As New JOBISSUE
+        JI.MdiParent = Me
+        JI.Show()
+    End Sub
+
 End Class
 End Namespace
