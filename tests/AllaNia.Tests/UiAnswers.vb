@@ -1,0 +1,55 @@
+Imports System.ComponentModel
+Imports System.Reflection
+
+''' <summary>What the area tests share: a form's private handlers, the screen a menu item opens,
+''' and the database read back through the program's own client.</summary>
+Public Module Screens
+    Private Const Flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance
+
+    ''' <summary>Calls the form's handler name(sender, e).</summary>
+    Public Sub Handler(f As Object, name As String, sender As Object, e As EventArgs)
+        Dim m = f.GetType().GetMethod(name, Flags)
+        If m Is Nothing Then Throw New MissingMethodException(f.GetType().Name, name)
+        Try
+            m.Invoke(f, New Object() {sender, e})
+        Catch ex As TargetInvocationException
+            Throw ex.InnerException
+        End Try
+    End Sub
+
+    ''' <summary>Runs a Validating handler as leaving the box does; True when it keeps the focus.</summary>
+    Public Function Validate(f As Object, name As String, Optional sender As Object = Nothing) As Boolean
+        Dim e As New CancelEventArgs()
+        Handler(f, name, sender, e)
+        Return e.Cancel
+    End Function
+
+    ''' <summary>Clicks the menu item and returns the screen of type T that it opened.</summary>
+    Public Function OpenFrom(Of T As Form)(item As ToolStripMenuItem) As T
+        item.PerformClick()
+        Ui.Until(Function() Ui.Open(Of T)() IsNot Nothing)
+        Dim f = Ui.Open(Of T)()
+        Application.DoEvents()
+        Return f
+    End Function
+
+    ''' <summary>The rows of a query run by the program's client (fvGetAQUERY) on the given catalog.</summary>
+    Public Function Rows(sql As String, Optional cons As String = Nothing) As DataRowCollection
+        Dim Srv As New DBService.DBService With {.Url = m_URL}
+        Return Srv.fvGetAQUERY(If(cons, m_Constring), sql, "QUERY_USER", "QUERY_PASSWORD").Tables(0).Rows
+    End Function
+
+    ''' <summary>The first column of the first row, trimmed, or Nothing.</summary>
+    Public Function Scalar(sql As String, Optional cons As String = Nothing) As String
+        Dim r = Rows(sql, cons)
+        Return If(r.Count = 0, Nothing, Trim(CStr(If(IsDBNull(r(0)(0)), "", r(0)(0)))))
+    End Function
+
+    ''' <summary>Closes every screen the test opened, so the next test starts from the login.</summary>
+    Public Sub CloseAll()
+        For Each f In Application.OpenForms.OfType(Of Form)().Where(Function(x) x.GetType().Namespace = "allaNia" AndAlso TypeOf x IsNot allaNia.Mainform).ToList()
+            f.AutoValidate = AutoValidate.Disable
+            f.Close()
+        Next
+    End Sub
+End Module
