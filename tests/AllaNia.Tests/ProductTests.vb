@@ -198,4 +198,130 @@ Public Class ProductTests
                    End Try
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub Rate_and_rack_update_sets_the_rate_of_the_product_and_its_stock_and_the_rack_of_the_branch()
+        Ui.Run(Sub()
+                   Dim m = Ui.Login("ADMIN", "admin")
+                   Try
+                       Exec("insert into promas (pm_cod, pm_nm, pm_srt) values ('T15RR', 'T15 RACKED ITEM', 10)")
+                       Exec("insert into stomas (st_cod, st_pmid, st_brcod, st_qty, st_srt) select pm_cod, pm_id, 'HO', 3, 10 from promas where pm_cod = 'T15RR'")
+                       Dim f = OpenFrom(Of RackNRate)(m.RateAndRackUpdateToolStripMenuItem)
+                       f.BtnSclose.PerformClick()
+                       f.txtBranch.Text = "HO"
+                       Assert.False(Validate(f, "txtBranch_Validating"))
+                       f.TxtCode.Text = "T15RR"
+                       Assert.False(Validate(f, "txtcode_Validating"))
+                       Assert.Equal("T15 RACKED ITEM", Trim(f.TxtName.Text))
+                       f.Txtsrt.Text = "12.75"
+                       f.txtrackno.Text = "T15-R7"
+                       f.BtnSave.PerformClick()
+                       Assert.Equal(12.75, CDbl(Scalar("select pm_srt from promas where pm_cod = 'T15RR'")))
+                       Assert.Equal(12.75, CDbl(Scalar("select st_srt from stomas where st_cod = 'T15RR' and st_brcod = 'HO'")))
+                       Assert.Equal("T15-R7", Scalar("select bk_rackno from brack where bk_pmcod = 'T15RR' and bk_brcod = 'HO'"))
+                   Finally
+                       CloseAll()
+                   End Try
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Rate_and_rack_update_refuses_an_unknown_branch_or_product()
+        Ui.Run(Sub()
+                   Dim m = Ui.Login("ADMIN", "admin")
+                   Try
+                       Dim f = OpenFrom(Of RackNRate)(m.RateAndRackUpdateToolStripMenuItem)
+                       f.BtnSclose.PerformClick()
+                       f.txtBranch.Text = "T15NOBR"
+                       Assert.True(Validate(f, "txtBranch_Validating"))
+                       f.txtBranch.Text = "HO"
+                       Assert.False(Validate(f, "txtBranch_Validating"))
+                       f.TxtCode.Text = "T15NOITEM"
+                       Assert.True(Validate(f, "txtcode_Validating"))
+                   Finally
+                       CloseAll()
+                   End Try
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub A_barcode_layout_is_saved_by_print()
+        Ui.Run(Sub()
+                   Dim m = Ui.Login("ADMIN", "admin")
+                   Try
+                       Dim f = OpenFrom(Of BarcodeForm)(m.BarcodeFormatToolStripMenuItem)
+                       f.txtcode.Text = "T15L"
+                       Validate(f, "txtcode_Validating")
+                       Dim dt = CType(f.DgBarcode.DataSource, DataTable)
+                       Assert.Equal(0, dt.Rows.Count)
+                       dt.Rows.Add("Header", "1", "[Bar Code]", "", "", "", "", "", "", "")
+                       dt.Rows.Add("Detail", "2", "[Name]", "[Rate]", "", "", "", "", "", "")
+                       f.BtnPrint.PerformClick()
+                       Dim r = Rows("select b_status, b_col, b_f1, b_f2 from barcodeform where b_cod = 'T15L' order by b_col")
+                       Assert.Equal(2, r.Count)
+                       Assert.Equal("Header", Trim(r(0)("b_status")))
+                       Assert.Equal("[Bar Code]", Trim(r(0)("b_f1")))
+                       Assert.Equal(2, CInt(r(1)("b_col")))
+                       Assert.Equal("[Rate]", Trim(r(1)("b_f2")))
+                   Finally
+                       CloseAll()
+                   End Try
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub A_discount_offer_is_saved_in_the_inventory_catalog()
+        Ui.Run(Sub()
+                   Dim m = Ui.Login("ADMIN", "admin")
+                   Try
+                       Dim f = OpenFrom(Of FreeScheme)(m.OfferMasterToolStripMenuItem)
+                       f.txtname.Text = "T15 FESTIVAL OFFER"
+                       f.cmbOtyp.SelectedIndex = 1
+                       f.CmbLInk.SelectedIndex = 1
+                       f.DtpDtf.Value = New Date(2026, 12, 1)
+                       f.DtpDtt.Value = New Date(2026, 12, 31)
+                       f.TxtDisper.Text = "12.5"
+                       f.BtnSave.PerformClick()
+                       Dim r = Rows("select om_typ, om_ptyp, om_dis, om_dtf, om_dtt from offermas where om_name = 'T15 FESTIVAL OFFER'", m_InvConstring)
+                       Assert.Equal(1, r.Count)
+                       Assert.Equal(1, CInt(r(0)("om_typ")))
+                       Assert.Equal(1, CInt(r(0)("om_ptyp")))
+                       Assert.Equal(12.5, CDbl(r(0)("om_dis")))
+                       Assert.Equal(New Date(2026, 12, 1), CDate(r(0)("om_dtf")).Date)
+                       Assert.Equal(New Date(2026, 12, 31), CDate(r(0)("om_dtt")).Date)
+                   Finally
+                       CloseAll()
+                   End Try
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub The_item_company_substitute_and_combo_lists_show_their_rows()
+        Ui.Run(Sub()
+                   Dim m = Ui.Login("ADMIN", "admin")
+                   Try
+                       Exec("insert into commas (cm_cod, cm_nm) values ('T15LC', 'T15 LISTED BRAND')")
+                       Exec("insert into subcat (sc_cod, sc_nm) values ('T15LS', 'T15 LISTED SUB CATEGORY')")
+                       Exec("insert into promas (pm_cod, pm_nm, pm_cc, pm_subcat, pm_srt) values ('T15LI', 'T15 LISTED ITEM', 'T15LC', 'T15LS', 7)")
+                       Exec("insert into promas (pm_cod, pm_nm, pm_srt) values ('T15LK', 'T15 LISTED KIT', 20)")
+                       Exec("insert into combopack (co_pmcod, co_srt) values ('T15LK', 20)")
+                       Exec("insert into combodet (cd_coid, cd_slno, cd_pmcod, cd_qty) select co_id, 1, 'T15LI', 2 from combopack where co_pmcod = 'T15LK'")
+                       Dim shown = Function(f As Form, col As String) CType(GridSource(f), DataTable).Rows.Cast(Of DataRow)().Select(Function(r) Trim(CStr(r(col)))).ToList()
+                       Dim items = OpenFrom(Of ProductlistNew)(m.ItemListToolStripMenuItem)
+                       items.BtnOk.PerformClick()
+                       Assert.Contains("T15LI", shown(items, "Code"))
+                       Dim groups = OpenFrom(Of ComGrpSgrplist)(m.CompanyGroupSubGroupListToolStripMenuItem)
+                       groups.BtnOk.PerformClick()
+                       Assert.Contains("T15LC", shown(groups, "Code"))
+                       Dim subs = OpenFrom(Of Sublist)(m.SubstituteListToolStripMenuItem)
+                       subs.BtnOk.PerformClick()
+                       Assert.Contains("T15LI", shown(subs, "PM_COD"))
+                       Dim combos = OpenFrom(Of Combolist)(m.ComboListToolStripMenuItem)
+                       combos.BtnOk.PerformClick()
+                       Assert.Contains("T15LI", shown(combos, "Code"))
+                   Finally
+                       CloseAll()
+                   End Try
+               End Sub)
+    End Sub
 End Class

@@ -45,6 +45,13 @@ Public Module Screens
         Return If(r.Count = 0, Nothing, Trim(CStr(If(IsDBNull(r(0)(0)), "", r(0)(0)))))
     End Function
 
+    ''' <summary>What the form's grid (its GridControl1 field) is bound to.</summary>
+    Public Function GridSource(f As Form) As Object
+        Dim g = f.GetType().GetField("GridControl1", Flags)
+        Dim c As Object = If(g IsNot Nothing, g.GetValue(f), f.GetType().GetProperty("GridControl1", Flags).GetValue(f))
+        Return c.GetType().GetProperty("DataSource").GetValue(c)
+    End Function
+
     ''' <summary>Closes every screen the test opened, so the next test starts from the login.</summary>
     Public Sub CloseAll()
         For Each f In Application.OpenForms.OfType(Of Form)().Where(Function(x) x.GetType().Namespace = "allaNia" AndAlso TypeOf x IsNot allaNia.Mainform).ToList()
