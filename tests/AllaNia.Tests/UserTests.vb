@@ -1,0 +1,287 @@
+Imports allaNia
+
+''' <summary>Users, rights and settings (issue 26) through the screens Mainform opens.</summary>
+Public Class UserTests
+    Private Shared Sub Exec(sql As String)
+        Dim Srv As New DBService.DBService With {.Url = m_URL}
+        Assert.True(Srv.fbUPDAquery(m_Constring, sql, "QUERY_USER", "QUERY_PASSWORD"), sql)
+    End Sub
+
+    Private Shared Function Node(parent As TreeNodeCollection, text As String) As TreeNode
+        Return parent.Cast(Of TreeNode)().First(Function(n) Trim(n.Text) = text)
+    End Function
+
+    <Fact>
+    Public Sub A_user_saved_with_rights_logs_in_and_sees_only_those_menus()
+        Ui.Run(Sub()
+                   Dim m = Ui.Login("ADMIN", "admin")
+                   Try
+                       Dim f = OpenFrom(Of UserMas)(m.UserAdminToolStripMenuItem)
+                       f.txtName.Text = "T26CASHIER"
+                       Assert.False(Validate(f, "txtName_Validating"))
+                       f.txtPswd.Text = "cash1"
+                       f.txtRetypePswd.Text = "cash1"
+                       f.txtBranch.Text = "HO"
+                       f.CmbTyp.SelectedIndex = 2
+                       f.TxtBackdays.Text = "3"
+                       Dim acc = Node(f.TrvMenu.Nodes(0).Nodes, "Account Master")
+                       acc.Checked = True
+                       Assert.True(acc.Nodes(2).Checked)
+                       acc.Nodes(2).Checked = False
+                       Node(f.TrvMenu.Nodes(3).Nodes, "Ledger Closing").Checked = True
+                       f.cmdSave.PerformClick()
+                       Dim u = Rows("select usr_typ, usr_sbrcode, usr_backdays from tbluser where usr_susername = 'T26CASHIER'")
+                       Assert.Equal(1, u.Count)
+                       Assert.Equal(2, CInt(u(0)("usr_typ")))
+                       Assert.Equal("HO", Trim(u(0)("usr_sbrcode")))
+                       Assert.Equal(3, CInt(u(0)("usr_backdays")))
+                       Dim r = Rows("select ur_add, ur_edit, ur_delete, ur_disp from userrights where ur_usr = 'T26CASHIER' and ur_typ = 'FILE' and ur_val = 'Account Master'")
+                       Assert.Equal(1, r.Count)
+                       Assert.Equal(1, CInt(r(0)("ur_add")))
+                       Assert.Equal(0, CInt(r(0)("ur_delete")))
+                       Assert.Equal(1, Rows("select ur_val from userrights where ur_usr = 'T26CASHIER' and ur_typ = 'TOOLS' and ur_val = 'Ledger Closing'").Count)
+                       CloseAll()
+
+                       m = Ui.Login("T26CASHIER", "cash1")
+                       Assert.Equal("T26CASHIER", m_LogedinUser)
+                       Assert.Equal(2, m_UserTyp)
+                       Assert.True(m.FileMenu.Available)
+                       Assert.True(m.Account_Master.Available)
+                       Assert.True(m.ToolsMenu.Available)
+                       Assert.True(m.Ledgerclosing.Available)
+                       Assert.False(m.Group_Master.Available)
+                       Assert.False(m.Baltfr.Available)
+                       Assert.False(m.TrnMenu.Available)
+                   Finally
+                       CloseAll()
+                   End Try
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub A_user_whose_passwords_differ_is_not_saved()
+        Ui.Run(Sub()
+                   Dim m = Ui.Login("ADMIN", "admin")
+                   Try
+                       Dim f = OpenFrom(Of UserMas)(m.UserAdminToolStripMenuItem)
+                       f.txtName.Text = ""
+                       Assert.True(Validate(f, "txtName_Validating"))
+                       f.txtName.Text = "T26TYPO"
+                       Validate(f, "txtName_Validating")
+                       f.txtPswd.Text = "one1"
+                       f.txtRetypePswd.Text = "one2"
+                       Dim before = Ui.Messages.Count
+                       f.cmdSave.PerformClick()
+                       Ui.Until(Function() Ui.Messages.Count > before)
+                       Assert.Equal("Password Mismatch", Ui.LastMessage())
+                       Assert.Equal(0, Rows("select usr_susername from tbluser where usr_susername = 'T26TYPO'").Count)
+                   Finally
+                       CloseAll()
+                   End Try
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Change_password_refuses_a_wrong_old_password_and_takes_the_new_one()
+        Ui.Run(Sub()
+                   Ui.OpenLogin().Close()
+                   ' A user of its own with CLERK's password and the right to Tools > Change Password
+                   ' (CLERK itself has no Tools rights, and other tests log in as CLERK/clerk).
+                   Exec("insert into tbluser (usr_scode, usr_susername, usr_spassword, usr_typ, usr_sbrcode, usr_backdays, usr_editrate, usr_editvoucher, usr_showcost) select '26', 'T26PW', usr_spassword, 2, 'HO', 0, 0, 0, 0 from tbluser where usr_susername = 'CLERK'")
+                   Exec("insert into userrights (ur_usr, ur_typ, ur_val, ur_add, ur_edit, ur_delete, ur_disp) values ('T26PW', 'TOOLS', 'Change Password', 1, 1, 1, 1)")
+                   Dim m = Ui.Login("T26PW", "clerk")
+                   Try
+                       Dim f = OpenFrom(Of ChangePswd)(m.ChangePasswordToolStripMenuItem)
+                       f.txtOldPswd.Text = "wrong"
+                       f.txtPswd.Text = "clerk2"
+                       f.txtRetypePswd.Text = "clerk2"
+                       Dim before = Ui.Messages.Count
+                       f.CmdSave.PerformClick()
+                       Ui.Until(Function() Ui.Messages.Count > before)
+                       Assert.Equal("Invalid User Credintial", Ui.LastMessage())
+                       Assert.False(f.IsDisposed)
+                       f.txtOldPswd.Text = "clerk"
+                       f.CmdSave.PerformClick()
+                       Assert.True(f.IsDisposed)
+                       m = Ui.Login("T26PW", "clerk2")
+                       Assert.Equal("T26PW", m_LogedinUser)
+                   Finally
+                       CloseAll()
+                   End Try
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Machine_ids_are_saved_and_a_deleted_row_goes()
+        Ui.Run(Sub()
+                   Dim m = Ui.Login("ADMIN", "admin")
+                   Try
+                       Dim f = OpenFrom(Of Macid)(m.MacidSettingToolStripMenuItem)
+                       Dim dt = CType(f.DgvMac.DataSource, DataTable)
+                       dt.Rows.Add("T26-PC-ONE")
+                       dt.Rows.Add("T26-PC-TWO")
+                       f.CmdSave.PerformClick()
+                       Assert.Equal(2, Rows("select m_id from mactbl where m_id like 'T26-PC-%'").Count)
+                       f = OpenFrom(Of Macid)(m.MacidSettingToolStripMenuItem)
+                       dt = CType(f.DgvMac.DataSource, DataTable)
+                       dt.Rows.Cast(Of DataRow)().First(Function(r) Trim(CStr(r("M_ID"))) = "T26-PC-ONE").Delete()
+                       f.CmdSave.PerformClick()
+                       Dim left = Rows("select m_id from mactbl where m_id like 'T26-PC-%'")
+                       Assert.Equal(1, left.Count)
+                       Assert.Equal("T26-PC-TWO", Trim(left(0)("m_id")))
+                   Finally
+                       CloseAll()
+                       Exec("delete from mactbl where m_id like 'T26-PC-%'")
+                   End Try
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub The_entry_period_is_saved()
+        Ui.Run(Sub()
+                   Dim m = Ui.Login("ADMIN", "admin")
+                   Dim f As ENTRYPERIOD = Nothing
+                   Dim start As Date, [end] As Date
+                   Try
+                       f = OpenFrom(Of ENTRYPERIOD)(m.Entryperioset)
+                       start = f.DtpAcStartDate.Value
+                       [end] = f.DtpAcEndDate.Value
+                       f.DtpAcStartDate.Value = New Date(2026, 5, 1)
+                       f.DtpAcEndDate.Value = New Date(2026, 12, 30)
+                       f.CmdSave.PerformClick()
+                       Dim r = Rows("select sy_aclsd, sy_acled from sysc")
+                       Assert.Equal(New Date(2026, 5, 1), CDate(r(0)("sy_aclsd")).Date)
+                       Assert.Equal(New Date(2026, 12, 30), CDate(r(0)("sy_acled")).Date)
+                   Finally
+                       CloseAll()
+                       If f IsNot Nothing Then
+                           ' Back to the seed's period, through the same screen.
+                           Dim g = OpenFrom(Of ENTRYPERIOD)(m.Entryperioset)
+                           g.DtpAcStartDate.Value = start
+                           g.DtpAcEndDate.Value = [end]
+                           g.CmdSave.PerformClick()
+                           CloseAll()
+                       End If
+                   End Try
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Settings_are_saved_and_reloaded()
+        Ui.Run(Sub()
+                   Dim m = Ui.Login("ADMIN", "admin")
+                   Dim before As DataRow = Nothing
+                   Dim days As String = Nothing
+                   Try
+                       before = Rows("select * from sysc")(0)
+                       Dim f = OpenFrom(Of Settings)(m.Settings)
+                       days = f.TxtBackdays.Text
+                       f.TxtBackdays.Text = "7"
+                       f.CmdSave.PerformClick()
+                       Assert.Equal(7, CInt(Scalar("select sy_backdays from sysc")))
+                       Assert.Equal(7, CInt(m_Sysc.Backdays))
+                   Finally
+                       CloseAll()
+                       If days IsNot Nothing Then
+                           Dim g = OpenFrom(Of Settings)(m.Settings)
+                           g.TxtBackdays.Text = days
+                           g.CmdSave.PerformClick()
+                           CloseAll()
+                       End If
+                   End Try
+                   ' Saving the screen keeps every other setting (an empty text may come back as NULL).
+                   Dim after = Rows("select * from sysc")(0)
+                   Dim changed = before.Table.Columns.Cast(Of DataColumn)().Where(Function(c) Trim(before(c.ColumnName).ToString()) <> Trim(after(c.ColumnName).ToString())).Select(Function(c) c.ColumnName & ": " & before(c.ColumnName).ToString() & " -> " & after(c.ColumnName).ToString()).ToList()
+                   Assert.True(changed.Count = 0, String.Join("; ", changed))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub A_loyalty_type_saved_with_a_blank_number_gets_one()
+        Ui.Run(Sub()
+                   Dim m = Ui.Login("ADMIN", "admin")
+                   Try
+                       Dim f = OpenFrom(Of LoyaltyType)(m.LoyaltyTypesToolStripMenuItem)
+                       f.TxtCode.Text = ""
+                       Assert.False(Validate(f, "TxtCode_Validating"))
+                       f.Txtname.Text = "T26 GOLD"
+                       f.CmbTier.SelectedIndex = 1
+                       f.CmbCtyp.SelectedIndex = 2
+                       f.CmdSave.PerformClick()
+                       Dim r = Rows("select lt_id, lt_ttyp, lt_ctyp from loyaltytype where lt_nm = 'T26 GOLD'")
+                       Assert.Equal(1, r.Count)
+                       Assert.True(CInt(r(0)("lt_id")) > 0)
+                       Assert.Equal(1, CInt(r(0)("lt_ttyp")))
+                       Assert.Equal(2, CInt(r(0)("lt_ctyp")))
+                   Finally
+                       CloseAll()
+                   End Try
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub A_loyalty_member_is_saved_and_refills()
+        Ui.Run(Sub()
+                   Dim m = Ui.Login("ADMIN", "admin")
+                   Try
+                       Dim f = OpenFrom(Of LoyaltyMas)(m.LoyaltyMasterToolStripMenuItem)
+                       f.TxtCode.Text = "T26L001"
+                       Assert.False(Validate(f, "TxtCode_Validating"))
+                       f.Txtname.Text = "T26 RAVI"
+                       f.TxtMobile.Text = "5552626"
+                       f.TxtUid.Text = "T26CARD1"
+                       f.TxtBranch.Text = "HO"
+                       Assert.False(Validate(f, "TxtBranch_Validating"))
+                       f.CmdSave.PerformClick()
+                       Dim r = Rows("select lm_nm, lm_mobile, lm_uid, lm_brcod, lm_crusr from loyaltymas where lm_cod = 'T26L001'")
+                       Assert.Equal(1, r.Count)
+                       Assert.Equal("T26 RAVI", Trim(r(0)("lm_nm")))
+                       Assert.Equal("5552626", Trim(r(0)("lm_mobile")))
+                       Assert.Equal("T26CARD1", Trim(r(0)("lm_uid")))
+                       Assert.Equal("ADMIN", Trim(r(0)("lm_crusr")))
+                       f.TxtCode.Text = "T26L001"
+                       Validate(f, "TxtCode_Validating")
+                       Assert.Equal("T26 RAVI", f.Txtname.Text)
+                       Assert.Equal("5552626", f.TxtMobile.Text)
+                   Finally
+                       CloseAll()
+                   End Try
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub A_loyalty_member_with_an_unknown_branch_or_type_is_held()
+        Ui.Run(Sub()
+                   Dim m = Ui.Login("ADMIN", "admin")
+                   Try
+                       Dim f = OpenFrom(Of LoyaltyMas)(m.LoyaltyMasterToolStripMenuItem)
+                       f.TxtCode.Text = ""
+                       Assert.True(Validate(f, "TxtCode_Validating"))
+                       f.TxtBranch.Text = "T26NOBR"
+                       Assert.True(Validate(f, "TxtBranch_Validating"))
+                       f.TxtLtyp.Text = "926"
+                       Assert.True(Validate(f, "TxtLtyp_Validating"))
+                   Finally
+                       CloseAll()
+                   End Try
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub The_loyalty_member_list_shows_the_members_of_the_dates()
+        Ui.Run(Sub()
+                   Dim m = Ui.Login("ADMIN", "admin")
+                   Try
+                       Exec("insert into loyaltymas (lm_cod, lm_nm, lm_mobile, lm_brcod, lm_crdt, lm_crusr, lm_inactive) values ('T26L900', 'T26 LISTED MEMBER', '5552690', 'HO', '2026-10-26', 'ADMIN', 0)")
+                       Dim f = OpenFrom(Of Loyaltylist)(m.LoyaltyMasterListToolStripMenuItem)
+                       f.MskDtf.Value = New Date(2026, 10, 26)
+                       f.MskDtt.Value = New Date(2026, 10, 26)
+                       f.BtnOk.PerformClick()
+                       Dim dt = CType(GridSource(f), DataTable)
+                       Assert.True(dt.Rows.Cast(Of DataRow)().Any(Function(r) r.ItemArray.Any(Function(v) Trim(v.ToString()) = "T26L900")))
+                   Finally
+                       CloseAll()
+                   End Try
+               End Sub)
+    End Sub
+End Class
