@@ -3,9 +3,9 @@ Imports allaNia
 ''' <summary>The product masters (issue 15) through the screens Mainform opens, logged in as ADMIN.</summary>
 Public Class ProductTests
     ''' <summary>Runs a statement of literal values made by the test through the program's client.</summary>
-    Private Shared Sub Exec(sql As String)
+    Private Shared Sub Exec(sql As String, Optional cons As String = Nothing)
         Dim Srv As New DBService.DBService With {.Url = m_URL}
-        Assert.True(Srv.fbUPDAquery(m_Constring, sql, "QUERY_USER", "QUERY_PASSWORD"), sql)
+        Assert.True(Srv.fbUPDAquery(If(cons, m_Constring), sql, "QUERY_USER", "QUERY_PASSWORD"), sql)
     End Sub
 
     <Fact>
@@ -319,6 +319,99 @@ Public Class ProductTests
                        Dim combos = OpenFrom(Of Combolist)(m.ComboListToolStripMenuItem)
                        combos.BtnOk.PerformClick()
                        Assert.Contains("T15LI", shown(combos, "Code"))
+                   Finally
+                       CloseAll()
+                   End Try
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Offer_settings_link_an_offer_to_the_brands_typed_in_its_grid()
+        Ui.Run(Sub()
+                   Dim m = Ui.Login("ADMIN", "admin")
+                   Try
+                       Exec("insert into offermas (om_name, om_typ, om_ptyp, om_dis) values ('T15 BRAND OFFER', 1, 1, 5)", m_InvConstring)
+                       Dim id = Scalar("select om_id from offermas where om_name = 'T15 BRAND OFFER'", m_InvConstring)
+                       Dim f = OpenFrom(Of OfferLink)(m.OfferSettingsToolStripMenuItem)
+                       f.txtname.Text = "T15 BRAND OFFER|" & id
+                       Assert.False(Validate(f, "txtname_Validating"))
+                       Assert.Equal("Brand", f.LblLink.Text)
+                       AddRow(f.DgvLink, "GEN", "")
+                       Handler(f, "DgvLink_CellEndEdit", f.DgvLink, New DataGridViewCellEventArgs(f.DgvLink.Columns("CODE").Index, 0))
+                       Assert.Equal("GENERAL", Trim(CStr(f.DgvLink.Rows(0).Cells("NAME").Value)))
+                       f.BtnSave.PerformClick()
+                       Dim r = Rows("select ol_typ, ol_code, ol_name from offerlink where ol_omid = " & id, m_InvConstring)
+                       Assert.Equal(1, r.Count)
+                       Assert.Equal(1, CInt(r(0)("ol_typ")))
+                       Assert.Equal("GEN", Trim(r(0)("ol_code")))
+                       Assert.Equal("GENERAL", Trim(r(0)("ol_name")))
+                   Finally
+                       CloseAll()
+                   End Try
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub A_combo_pack_is_saved_with_its_items()
+        Ui.Run(Sub()
+                   Dim m = Ui.Login("ADMIN", "admin")
+                   Try
+                       Exec("insert into promas (pm_cod, pm_nm, pm_srt, pm_inv) values ('T15CK', 'T15 GIFT KIT', 30, 2)")
+                       Exec("insert into promas (pm_cod, pm_nm, pm_srt) values ('T15CI', 'T15 KIT PART', 9)")
+                       Dim f = OpenFrom(Of CombopackNew)(m.ComboPackEntryToolStripMenuItem)
+                       ' A product that is not a combo is refused.
+                       f.TxtCode.Text = "T15CI"
+                       Assert.True(Validate(f, "TxtCode_Validating"))
+                       Assert.Equal("Not a Combo Item", Ui.LastMessage())
+                       f.TxtCode.Text = "T15CK"
+                       Assert.False(Validate(f, "TxtCode_Validating"))
+                       Assert.Equal("T15 GIFT KIT", f.LblName.Text)
+                       AddRow(f.DgvItem, "", "T15CI", "", "2")
+                       Handler(f, "DgvItem_CellEndEdit", f.DgvItem, New DataGridViewCellEventArgs(f.DgvItem.Columns("CO_PMCOD").Index, 0))
+                       Assert.Equal("T15 KIT PART", Trim(CStr(f.DgvItem.Rows(0).Cells("PM_NM").Value)))
+                       f.TxtSrt.Text = "28"
+                       f.BtnSave.PerformClick()
+                       Assert.Equal(28.0, CDbl(Scalar("select co_srt from combopack where co_pmcod = 'T15CK'")))
+                       Dim r = Rows("select cd_slno, cd_pmcod, cd_qty from combodet join combopack on co_id = cd_coid where co_pmcod = 'T15CK'")
+                       Assert.Equal(1, r.Count)
+                       Assert.Equal(1, CInt(r(0)("cd_slno")))
+                       Assert.Equal("T15CI", Trim(r(0)("cd_pmcod")))
+                       Assert.Equal(2.0, CDbl(r(0)("cd_qty")))
+                   Finally
+                       CloseAll()
+                   End Try
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub A_rate_contract_is_saved_for_a_customer()
+        Ui.Run(Sub()
+                   Dim m = Ui.Login("ADMIN", "admin")
+                   Try
+                       Exec("insert into acmas (ac_cod, ac_nm, ac_gc, ac_grid, ac_typ, ac_untyp, ac_maingc) select 'T15RC', 'T15 CONTRACT CUSTOMER', 'SD', gr_id, 1, 'SD', 'CUA' from groupmas where gr_cod = 'SD'")
+                       Exec("insert into acaddress (ad_acid, ad_ad1) select ac_id, 'T15 LANE' from acmas where ac_cod = 'T15RC'")
+                       Exec("insert into promas (pm_cod, pm_nm, pm_srt) values ('T15RI', 'T15 CONTRACT ITEM', 40)")
+                       Dim f = OpenFrom(Of RTCont)(m.RateContractToolStripMenuItem)
+                       ' A code that is not a customer is refused.
+                       f.TxtCode.Text = "S001"
+                       Assert.True(Validate(f, "TxtCode_Validating"))
+                       f.TxtCode.Text = "T15RC"
+                       Assert.False(Validate(f, "TxtCode_Validating"))
+                       Assert.Equal("T15 CONTRACT CUSTOMER", f.LblName.Text)
+                       f.DtpDtf.Value = New Date(2026, 11, 1)
+                       f.DtpDtt.Value = New Date(2026, 11, 30)
+                       AddRow(f.DgvRate, "T15RI", "", "", "35.5")
+                       Handler(f, "DgvRate_CellEndEdit", f.DgvRate, New DataGridViewCellEventArgs(f.DgvRate.Columns("RT_PC").Index, 0))
+                       Assert.Equal("T15 CONTRACT ITEM", Trim(CStr(f.DgvRate.Rows(0).Cells("RT_PN").Value)))
+                       Dim before = Ui.Messages.Count
+                       f.BtnSave.PerformClick()
+                       Assert.Equal(before, Ui.Messages.Count)
+                       Dim r = Rows("select rt_pmcod, rt_rate, rt_dtf, rt_dtt from rtcont where rt_accod = 'T15RC'")
+                       Assert.Equal(1, r.Count)
+                       Assert.Equal("T15RI", Trim(r(0)("rt_pmcod")))
+                       Assert.Equal(35.5, CDbl(r(0)("rt_rate")))
+                       Assert.Equal(New Date(2026, 11, 1), CDate(r(0)("rt_dtf")).Date)
+                       Assert.Equal(New Date(2026, 11, 30), CDate(r(0)("rt_dtt")).Date)
                    Finally
                        CloseAll()
                    End Try

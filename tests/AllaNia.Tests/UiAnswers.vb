@@ -52,6 +52,16 @@ Public Module Screens
         Return c.GetType().GetProperty("DataSource").GetValue(c)
     End Function
 
+    ''' <summary>Adds a row to the table a grid is bound to, as if typed. Under Mono the grid does not
+    ''' show rows added to its table afterwards, so it is bound to the same table again.</summary>
+    Public Sub AddRow(g As DataGridView, ParamArray values() As Object)
+        Dim dt = CType(g.DataSource, DataTable)
+        dt.Rows.Add(values)
+        g.DataSource = Nothing
+        g.DataSource = dt
+        Application.DoEvents()
+    End Sub
+
     ''' <summary>Closes every screen the test opened, so the next test starts from the login.</summary>
     Public Sub CloseAll()
         For Each f In Application.OpenForms.OfType(Of Form)().Where(Function(x) x.GetType().Namespace = "allaNia" AndAlso TypeOf x IsNot allaNia.Mainform).ToList()

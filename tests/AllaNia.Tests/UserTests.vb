@@ -189,8 +189,14 @@ Public Class UserTests
                            CloseAll()
                        End If
                    End Try
-                   ' Saving the screen keeps every other setting (an empty text may come back as NULL).
+                   ' Saving the screen keeps every other setting; an empty text comes back as NULL
+                   ' (the program reads both as ""), and is put back as the seed had it.
                    Dim after = Rows("select * from sysc")(0)
+                   For Each c As DataColumn In before.Table.Columns
+                       If Not IsDBNull(before(c.ColumnName)) AndAlso before(c.ColumnName).ToString() = "" AndAlso IsDBNull(after(c.ColumnName)) Then
+                           Exec("update sysc set " & c.ColumnName & " = '' where " & c.ColumnName & " is null")
+                       End If
+                   Next
                    Dim changed = before.Table.Columns.Cast(Of DataColumn)().Where(Function(c) Trim(before(c.ColumnName).ToString()) <> Trim(after(c.ColumnName).ToString())).Select(Function(c) c.ColumnName & ": " & before(c.ColumnName).ToString() & " -> " & after(c.ColumnName).ToString()).ToList()
                    Assert.True(changed.Count = 0, String.Join("; ", changed))
                End Sub)
