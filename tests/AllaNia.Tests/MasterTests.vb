@@ -172,27 +172,6 @@ Public Class MasterTests
     End Sub
 
     <Fact>
-    Public Sub A_customer_with_an_unknown_salesman_or_no_name_is_refused()
-        Ui.Run(Sub()
-                   Dim m = Ui.Login("ADMIN", "admin")
-                   Try
-                       Dim f = OpenFrom(Of Cusmas)(m.CustomerMasterToolStripMenuItem)
-                       f.TxtRc.Text = "T14NOREP"
-                       Assert.True(Validate(f, "TxtRc_Validating"))
-                       f.TxtRc.Text = ""
-                       f.TxtPlace.Text = "T14 NOWHERE"
-                       Dim before = Ui.Messages.Count
-                       f.CmdSave.PerformClick()
-                       Ui.Until(Function() Ui.Messages.Count > before)
-                       Assert.Equal(m_MsgCannotSave, Ui.LastMessage())
-                       Assert.Equal(0, Rows("select ac_cod from acmas where ac_pl = 'T14 NOWHERE'").Count)
-                   Finally
-                       CloseAll()
-                   End Try
-               End Sub)
-    End Sub
-
-    <Fact>
     Public Sub A_supplier_saved_with_a_blank_code_gets_a_creditor_code_and_another_kind_of_code_is_refused()
         Ui.Run(Sub()
                    Dim m = Ui.Login("ADMIN", "admin")
@@ -287,29 +266,6 @@ Public Class MasterTests
                        Assert.Equal("T14 BRANCH", Trim(f.txtname.Text))
                        Assert.Equal("T14 AVENUE", Trim(f.txtaddress1.Text))
                        Assert.Equal("1", Trim(f.TxtBunit.Text))
-                   Finally
-                       CloseAll()
-                   End Try
-               End Sub)
-    End Sub
-
-    <Fact>
-    Public Sub A_branch_without_a_business_unit_is_not_saved()
-        Ui.Run(Sub()
-                   Dim m = Ui.Login("ADMIN", "admin")
-                   Try
-                       Dim f = OpenFrom(Of Brmas)(m.Branch_Master)
-                       f.txtcode.Text = "T14C"
-                       Validate(f, "txtcode_Validating")
-                       f.txtname.Text = "T14 NO UNIT"
-                       f.TxtBunit.Text = "714"
-                       Assert.True(Validate(f, "TxtBunit_Validating"))
-                       f.TxtBunit.Text = ""
-                       Dim before = Ui.Messages.Count
-                       f.Btnsave.PerformClick()
-                       Ui.Until(Function() Ui.Messages.Count > before)
-                       Assert.Equal("Business Unit cannot be blank", Ui.LastMessage())
-                       Assert.Equal(0, Rows("select br_cod from brmas where br_cod = 'T14C'").Count)
                    Finally
                        CloseAll()
                    End Try

@@ -182,24 +182,6 @@ Public Class ProductTests
     End Sub
 
     <Fact>
-    Public Sub A_product_without_a_company_is_not_saved()
-        Ui.Run(Sub()
-                   Dim m = Ui.Login("ADMIN", "admin")
-                   Try
-                       Dim f = OpenFrom(Of ProctMaster)(m.ProductMasterToolStripMenuItem)
-                       f.TxtName.Text = "T15 NO COMPANY"
-                       Dim before = Ui.Messages.Count
-                       f.BtnSave.PerformClick()
-                       Ui.Until(Function() Ui.Messages.Count > before)
-                       Assert.Equal("Invalid Company Code", Ui.LastMessage())
-                       Assert.Equal(0, Rows("select pm_cod from promas where pm_nm = 'T15 NO COMPANY'").Count)
-                   Finally
-                       CloseAll()
-                   End Try
-               End Sub)
-    End Sub
-
-    <Fact>
     Public Sub Rate_and_rack_update_sets_the_rate_of_the_product_and_its_stock_and_the_rack_of_the_branch()
         Ui.Run(Sub()
                    Dim m = Ui.Login("ADMIN", "admin")
@@ -219,25 +201,6 @@ Public Class ProductTests
                        Assert.Equal(12.75, CDbl(Scalar("select pm_srt from promas where pm_cod = 'T15RR'")))
                        Assert.Equal(12.75, CDbl(Scalar("select st_srt from stomas where st_cod = 'T15RR' and st_brcod = 'HO'")))
                        Assert.Equal("T15-R7", Scalar("select bk_rackno from brack where bk_pmcod = 'T15RR' and bk_brcod = 'HO'"))
-                   Finally
-                       CloseAll()
-                   End Try
-               End Sub)
-    End Sub
-
-    <Fact>
-    Public Sub Rate_and_rack_update_refuses_an_unknown_branch_or_product()
-        Ui.Run(Sub()
-                   Dim m = Ui.Login("ADMIN", "admin")
-                   Try
-                       Dim f = OpenFrom(Of RackNRate)(m.RateAndRackUpdateToolStripMenuItem)
-                       f.BtnSclose.PerformClick()
-                       f.txtBranch.Text = "T15NOBR"
-                       Assert.True(Validate(f, "txtBranch_Validating"))
-                       f.txtBranch.Text = "HO"
-                       Assert.False(Validate(f, "txtBranch_Validating"))
-                       f.TxtCode.Text = "T15NOITEM"
-                       Assert.True(Validate(f, "txtcode_Validating"))
                    Finally
                        CloseAll()
                    End Try

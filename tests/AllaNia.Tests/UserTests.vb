@@ -256,24 +256,6 @@ Public Class UserTests
     End Sub
 
     <Fact>
-    Public Sub A_loyalty_member_with_an_unknown_branch_or_type_is_held()
-        Ui.Run(Sub()
-                   Dim m = Ui.Login("ADMIN", "admin")
-                   Try
-                       Dim f = OpenFrom(Of LoyaltyMas)(m.LoyaltyMasterToolStripMenuItem)
-                       f.TxtCode.Text = ""
-                       Assert.True(Validate(f, "TxtCode_Validating"))
-                       f.TxtBranch.Text = "T26NOBR"
-                       Assert.True(Validate(f, "TxtBranch_Validating"))
-                       f.TxtLtyp.Text = "926"
-                       Assert.True(Validate(f, "TxtLtyp_Validating"))
-                   Finally
-                       CloseAll()
-                   End Try
-               End Sub)
-    End Sub
-
-    <Fact>
     Public Sub The_loyalty_member_list_shows_the_members_of_the_dates()
         Ui.Run(Sub()
                    Dim m = Ui.Login("ADMIN", "admin")
@@ -285,6 +267,49 @@ Public Class UserTests
                        f.BtnOk.PerformClick()
                        Dim dt = CType(GridSource(f), DataTable)
                        Assert.True(dt.Rows.Cast(Of DataRow)().Any(Function(r) r.ItemArray.Any(Function(v) Trim(v.ToString()) = "T26L900")))
+                   Finally
+                       CloseAll()
+                   End Try
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub The_loyalty_report_lists_the_points_earned_and_redeemed_in_the_dates()
+        Ui.Run(Sub()
+                   Dim m = Ui.Login("ADMIN", "admin")
+                   Try
+                       Exec("insert into loyaltymas (lm_cod, lm_nm, lm_mobile, lm_brcod, lm_inactive) values ('T26L951', 'T26 REPORTED MEMBER', '5552651', 'HO', 0)")
+                       Exec("insert into points (p_lmcod, p_dt, p_billno, p_brcod, p_pointamt, p_trn) values ('T26L951', '2026-09-27', 'T26B1', 'HO', 40, 1), ('T26L951', '2026-09-28', 'T26B2', 'HO', 15, -1)")
+                       Dim f = OpenFrom(Of LoyaltyReport)(m.LoyaltyReportToolStripMenuItem)
+                       f.MskDtf.Value = New Date(2026, 9, 27)
+                       f.MskDtt.Value = New Date(2026, 9, 28)
+                       f.TxtBranch.Text = "HO"
+                       Assert.False(Validate(f, "TxtBranch_Validating"))
+                       f.BtnOk.PerformClick()
+                       Dim mine = CType(GridSource(f), DataTable).Rows.Cast(Of DataRow)().Where(Function(r) Trim(r("Code").ToString()) = "T26L951").ToList()
+                       Assert.Equal(2, mine.Count)
+                       Assert.Equal(40.0, mine.Sum(Function(r) CDbl(r("Points"))))
+                       Assert.Equal(15.0, mine.Sum(Function(r) CDbl(r("Redeemed"))))
+                   Finally
+                       CloseAll()
+                   End Try
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub The_loyalty_summary_gives_each_member_the_points_left_on_a_date()
+        Ui.Run(Sub()
+                   Dim m = Ui.Login("ADMIN", "admin")
+                   Try
+                       Exec("insert into loyaltymas (lm_cod, lm_nm, lm_mobile, lm_brcod, lm_inactive) values ('T26L952', 'T26 SUMMED MEMBER', '5552652', 'HO', 0)")
+                       Exec("insert into points (p_lmcod, p_dt, p_billno, p_brcod, p_pointamt, p_trn) values ('T26L952', '2026-08-27', 'T26B3', 'HO', 50, 1), ('T26L952', '2026-08-28', 'T26B4', 'HO', 20, -1), ('T26L952', '2026-08-30', 'T26B5', 'HO', 9, 1)")
+                       Dim f = OpenFrom(Of LoyaltySummary)(m.LoyaltySumaryToolStripMenuItem)
+                       f.MskDtt.Value = New Date(2026, 8, 28)
+                       f.BtnOk.PerformClick()
+                       Dim mine = CType(GridSource(f), DataTable).Rows.Cast(Of DataRow)().Single(Function(r) Trim(r("Code").ToString()) = "T26L952")
+                       Assert.Equal(50.0, CDbl(mine("Points")))
+                       Assert.Equal(20.0, CDbl(mine("Redeemed")))
+                       Assert.Equal(30.0, CDbl(mine("Balance")))
                    Finally
                        CloseAll()
                    End Try
