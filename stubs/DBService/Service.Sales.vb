@@ -1,5 +1,5 @@
 ' Stand-in for the DBService web service: the web methods of the sales screens (POSNEW's counters,
-' favourites and voided lines; CounterOpen, CounterClose; Billing's sales bills and delivery notes and their prints).
+' favourites and voided lines; CounterOpen, CounterClose; Billing's sales bills and delivery notes, their prints and the bill cancel).
 Imports System.Globalization
 Imports System.Xml
 Imports Npgsql
@@ -335,6 +335,46 @@ Partial Public Class DBService
         Catch ex As Exception
             Console.Error.WriteLine("fbADD_VOID: " & ex.Message)
             Return False
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' The head of sales bill sBillno of branch sBrcod that is not cancelled (sh_id, sh_dt, sh_crcode,
+    ''' sh_cunm, sh_tot, sh_taxamt, sh_netamt), for the cancel and copy panels; sType "1" is a sales
+    ''' bill (the other, an estimate, is not saved here, so it finds none).
+    ''' </summary>
+    Public Function fvGetBillHead(ByVal sCons As String, ByVal sBillno As String, ByVal sType As String, ByVal sBrcod As String, ByVal wusr As String, ByVal wpwd As String) As DataSet
+        Return GetDataSet(sCons, "select sh_id, sh_no, sh_dt, sh_cucod as sh_crcode, sh_name as sh_cunm, sh_amt as sh_tot, sh_tax as sh_taxamt, " &
+            "coalesce(sh_amt, 0) - coalesce(sh_disamt, 0) + coalesce(sh_tax, 0) + coalesce(sh_cess, 0) + coalesce(sh_coi, 0) as sh_netamt " &
+            "from salhead where sh_no = @no and sh_brcod = @br and trim(@typ) = '1' and coalesce(sh_flg, '') <> 'C'",
+            "no", Trim(sBillno), "br", Trim(sBrcod), "typ", sType)
+    End Function
+
+    ''' <summary>
+    ''' Cancels sales bill sBillno (id DSalid) of branch sBrcod: the bill is flagged 'C', its stock
+    ''' goes back to its stomas rows, and its sales voucher and payments are taken out. The answer is
+    ''' the message the screen shows.
+    ''' </summary>
+    Public Function fsCancelBill(ByVal sCons As String, ByVal sBillno As String, ByVal sTyp As String, ByVal sBrcod As String, ByVal SUser As String, ByVal DSalid As Double, ByVal sBdt As String, ByVal acbase As String, ByVal wusr As String, ByVal wpwd As String) As String
+        Try
+            Using Cn As NpgsqlConnection = Connect(sCons)
+                Using Tr As NpgsqlTransaction = Cn.BeginTransaction()
+                    Dim Id As Long = CLng(DSalid)
+                    If Run(Cn, "update salhead set sh_flg = 'C', sh_rem = trim(coalesce(sh_rem, '') || ' Cancelled by ' || @usr) " &
+                           "where sh_id = @id and sh_no = @no and sh_brcod = @br and coalesce(sh_flg, '') <> 'C'", "usr", SUser, "id", Id, "no", Trim(sBillno), "br", Trim(sBrcod)) = 0 Then
+                        Return "Bill not found"
+                    End If
+                    Run(Cn, "update stomas set st_qty = coalesce(st_qty, 0) + d.q from (select sd_stid, sum(coalesce(sd_qty, 0) + coalesce(sd_frq, 0)) as q from saldet " &
+                        "where sd_shid = @id group by sd_stid) d where stomas.st_id = d.sd_stid", "id", Id)
+                    Run(Cn, "delete from ledger where le_vtyp = '02' and le_rn = @no and le_bc = @br", "no", Trim(sBillno), "br", Trim(sBrcod))
+                    Run(Cn, "delete from credit where cr_shid = @id and cr_brcod = @br", "id", Id, "br", Trim(sBrcod))
+                    Tr.Commit()
+                End Using
+            End Using
+            Return "Bill Cancelled"
+        Catch ex As Exception
+            Console.Error.WriteLine("fsCancelBill: " & ex.Message)
+            Return ex.Message
         End Try
     End Function
 
