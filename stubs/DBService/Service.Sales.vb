@@ -295,13 +295,13 @@ Partial Public Class DBService
     End Function
 
     ''' <summary>
-    ''' The stock rows of product Pmcod in branch Brcod that Billing's stock panel and stock check
-    ''' read (ST_ID, ST_BN, ST_EXP, ST_QTY, ST_SRT, ST_MRP, ST_BARCODE, ST_DT); Id, when not 0, the
+    ''' The stock rows of product code in branch brcod that Billing's stock panel and stock check
+    ''' read (ST_ID, ST_BN, ST_EXP, ST_QTY, ST_SRT, ST_MRP, ST_BARCODE, ST_DT); id, when not 0, the
     ''' one row of that id.
     ''' </summary>
-    Public Function fvGetStockforbillingbranch(ByVal sCons As String, ByVal Pmcod As String, ByVal Opt As Integer, ByVal Id As Double, ByVal Brcod As String, ByVal wusr As String, ByVal wpwd As String) As DataSet
+    Public Function fvGetStockforbillingbranch(ByVal sCons As String, ByVal code As String, ByVal Opt As Integer, ByVal id As Double, ByVal brcod As String, ByVal wusr As String, ByVal wpwd As String) As DataSet
         Return GetDataSet(sCons, "select ST_ID, ST_COD, ST_BN, ST_EXP, ST_QTY, ST_SRT, ST_MRP, ST_NRT, ST_BARCODE, ST_DT from stomas " &
-            "where st_cod = @pc and st_brcod = @br and (@id = 0 or st_id = @id) order by st_id", "pc", Trim(Pmcod), "br", Trim(Brcod), "id", CLng(Id))
+            "where st_cod = @pc and st_brcod = @br and (@id = 0 or st_id = @id) order by st_id", "pc", Trim(code), "br", Trim(brcod), "id", CLng(id))
     End Function
 
     ''' <summary>The special rates (sr_rate, sr_dis) of product PMCOD in branch BRCOD that hold on DT.</summary>
