@@ -71,7 +71,8 @@ Partial Public Class DBService
     ''' Saves a bill of Billing (Ts: a serialised ClassBilling; Orddet: the lines, Table rows of
     ''' TRD_*; Paydet: PAY_COD, PAY_QTY, PAY_RATE, PAY_AMT, PAY_CARDNO; AddlessDet: ac_cod, ac_amt,
     ''' ac_rem, ac_acid). Billtype 0 is a sales bill (salhead/saldet, its payments in credit, its
-    ''' ledger posting as a sales voucher '02'), 2 a delivery note (dcsalhead/dcsaldet, stock held in
+    ''' ledger posting as a sales voucher '02'), 1 a branch transfer to the branch in Crcode
+    ''' (tfrhead/tfrdet, the stock added there), 2 a delivery note (dcsalhead/dcsaldet, stock held in
     ''' st_dcqty). The stock leaves stomas (the line's TRD_STID, else the product's first row in the
     ''' branch). The answer is the bill number, or a text starting with Error.
     ''' </summary>
@@ -79,10 +80,13 @@ Partial Public Class DBService
         Try
             Dim B As New XmlData(Ts)
             Dim Btyp As Integer = B.Int("Billtype")
-            If Btyp <> 0 AndAlso Btyp <> 2 Then Return "Error Bill type " & Btyp.ToString() & " is not saved here"
+            If Btyp < 0 OrElse Btyp > 2 Then Return "Error Bill type " & Btyp.ToString() & " is not saved here"
             Dim Dc As Boolean = (Btyp = 2)
-            Dim Hd As String = If(Dc, "dcsalhead", "salhead")
-            Dim Det As String = If(Dc, "dcsaldet", "saldet")
+            Dim Tfr As Boolean = (Btyp = 1)
+            Dim Hd As String = If(Dc, "dcsalhead", If(Tfr, "tfrhead", "salhead"))
+            Dim Det As String = If(Dc, "dcsaldet", If(Tfr, "tfrdet", "saldet"))
+            Dim Counter As String = If(Dc, "br_dcno", If(Tfr, "br_tfrno", "br_billno"))
+            Dim Tc As String = If(Dc, "51", If(Tfr, "52", "50"))
             Dim Brcod As String = B.Text("Brcod")
             Dim Bdt As Date = Date.ParseExact(DT, "yyyy-MM-dd", CultureInfo.InvariantCulture)
             Dim Odis As Double = B.Num("Odis")
@@ -91,18 +95,18 @@ Partial Public Class DBService
             If Lines.Count = 0 Then Return "Error No items"
             Using Cn As NpgsqlConnection = Connect(sCons)
                 Using Tr As NpgsqlTransaction = Cn.BeginTransaction()
-                    Dim Br As DataTable = Fill(Cn, "select br_id, coalesce(br_prefix, '') as br_prefix, coalesce(br_billno, 0) as br_billno, coalesce(br_dcno, 0) as br_dcno " &
+                    Dim Br As DataTable = Fill(Cn, "select br_id, coalesce(br_prefix, '') as br_prefix, coalesce(br_billno, 0) as br_billno, coalesce(br_dcno, 0) as br_dcno, coalesce(br_tfrno, 0) as br_tfrno " &
                         "from brmas where br_cod = @br for update", "", New Object() {"br", Brcod}).Tables(0)
                     If Br.Rows.Count = 0 Then Return "Error Branch " & Brcod & " not found"
                     Dim Brid As Long = CLng(Br.Rows(0)("br_id"))
-                    Dim Seq As Double = CDbl(Br.Rows(0)(If(Dc, "br_dcno", "br_billno"))) + 1
+                    Dim Seq As Double = CDbl(Br.Rows(0)(Counter)) + 1
                     Dim Billno As String = Trim(CStr(Br.Rows(0)("br_prefix"))) & Seq.ToString(CultureInfo.InvariantCulture)
-                    Run(Cn, "update brmas set " & If(Dc, "br_dcno", "br_billno") & " = @seq where br_id = @id", "seq", Seq, "id", Brid)
+                    Run(Cn, "update brmas set " & Counter & " = @seq where br_id = @id", "seq", Seq, "id", Brid)
                     Dim Salid As Long = CLng(Scalar(Cn, "insert into " & Hd & " (sh_no, sh_brcod, sh_brid, sh_dt, sh_tc, sh_typ, sh_cucod, sh_cuid, sh_name, sh_mobile, sh_rc, sh_usr, " &
                         "sh_amt, sh_disamt, sh_disper, sh_offerdis, sh_tax, sh_cess, sh_cess2, sh_coi, sh_add, sh_cashrcvd, sh_baltopay, sh_cramt, sh_sramt, sh_srno, sh_ratetyp, " &
                         "sh_ordno, sh_orddt, sh_ohid, sh_ship1, sh_ship2, sh_ship3, sh_ship4, sh_rem) values (@no, @br, @brid, @dt, @tc, @typ, @cucod, @cuid, @name, @mobile, @rc, @usr, " &
                         "@amt, @disamt, @disper, @offerdis, @tax, @cess, @cess2, @coi, @add, @cash, @bal, @cramt, @sramt, @srno, @ratetyp, @ordno, @orddt, @ohid, @s1, @s2, @s3, @s4, @rem) returning sh_id",
-                        "no", Billno, "br", Brcod, "brid", Brid, "dt", Bdt, "tc", If(Dc, "51", "50"), "typ", Btyp, "cucod", B.Text("Crcode"), "cuid", CLng(B.Num("Cuid")),
+                        "no", Billno, "br", Brcod, "brid", Brid, "dt", Bdt, "tc", Tc, "typ", Btyp, "cucod", B.Text("Crcode"), "cuid", CLng(B.Num("Cuid")),
                         "name", B.Text("Cuname"), "mobile", B.Text("MobileNo"), "rc", B.Text("Rc"), "usr", Usr, "amt", B.Num("Tot"), "disamt", B.Num("Tdisamt"), "disper", Odis,
                         "offerdis", B.Num("Offerdis"), "tax", B.Num("Taxamt"), "cess", B.Num("Cess"), "cess2", B.Num("Cess2"), "coi", B.Num("Coiamt"), "add", B.Num("Addless"),
                         "cash", B.Num("CashPaid"), "bal", B.Num("Balancetopay"), "cramt", B.Num("Cramt"), "sramt", B.Num("Sramt"), "srno", B.Text("Srno"), "ratetyp", B.Int("RateType"),
@@ -150,12 +154,18 @@ Partial Public Class DBService
                             End If
                             If Lcost = 0 Then Lcost = CDbl(If(Scalar(Cn, "select coalesce(st_nrt, 0) from stomas where st_id = @id", "id", Stid), 0.0))
                         End If
+                        ' A transfer brings the stock into the branch it is made to (the bill's party code).
+                        If Tfr AndAlso Run(Cn, "update stomas set st_qty = coalesce(st_qty, 0) + @q where st_id = (select st_id from stomas where st_cod = @pc and st_brcod = @to order by st_id limit 1)",
+                                "q", Qty + Frq, "pc", P("pm_cod"), "to", B.Text("Crcode")) = 0 Then
+                            Run(Cn, "insert into stomas (st_cod, st_pmid, st_brcod, st_brid, st_qty, st_un, st_nrt, st_srt, st_mrp, st_dt) select @pc, @pmid, br_cod, br_id, @q, @un, @nrt, @srt, @mrp, @dt from brmas where br_cod = @to",
+                                "pc", P("pm_cod"), "pmid", CLng(P("pm_id")), "q", Qty + Frq, "un", Pmun, "nrt", Lcost, "srt", Srate, "mrp", L.Num("TRD_MRP"), "dt", Bdt, "to", B.Text("Crcode"))
+                        End If
                         Sl += 1
                         Run(Cn, "insert into " & Det & " (sd_shid, sd_brcod, sd_brid, sd_tc, sd_no, sd_dt, sd_slno, sd_pc, sd_pmid, sd_pn, sd_des, sd_typ, sd_stid, sd_qty, sd_frq, sd_un, sd_bun, sd_uom, " &
                             "sd_srt, sd_mrp, sd_crt, sd_wrt, sd_retrate, sd_lcost, sd_amt, sd_disper, sd_disamt, sd_odis, sd_stper, sd_taxamt, sd_sgstamt, sd_cgstamt, sd_igstamt, sd_cess, sd_cess2, " &
                             "sd_cessamt, sd_cessamt2, sd_hsn, sd_dcsdid, sd_jobid) values (@shid, @br, @brid, @tc, @no, @dt, @sl, @pc, @pmid, @pn, @des, @typ, @stid, @qty, @frq, @un, @bun, @uom, " &
                             "@srt, @mrp, @crt, @wrt, @ret, @lcost, @amt, @disper, @disamt, @odis, @stper, @tax, @sgst, @cgst, @igst, @cess, @cess2, @cessamt, @cessamt2, @hsn, @dcsdid, @jobid)",
-                            "shid", Salid, "br", Brcod, "brid", Brid, "tc", If(Dc, "51", "50"), "no", Billno, "dt", Bdt, "sl", Sl, "pc", P("pm_cod"), "pmid", CLng(P("pm_id")),
+                            "shid", Salid, "br", Brcod, "brid", Brid, "tc", Tc, "no", Billno, "dt", Bdt, "sl", Sl, "pc", P("pm_cod"), "pmid", CLng(P("pm_id")),
                             "pn", If(L.Text("TRD_NM") = "", P("pm_nm"), L.Text("TRD_NM")), "des", L.Text("TRD_DES"), "typ", Btyp, "stid", Stid, "qty", Qty, "frq", Frq, "un", Pmun, "bun", Bun,
                             "uom", If(L.Text("TRD_UOM") = "", P("pm_uom"), L.Text("TRD_UOM")), "srt", Srate, "mrp", L.Num("TRD_MRP"), "crt", P("pm_crt"), "wrt", P("pm_wrt"), "ret", P("pm_srt"),
                             "lcost", Lcost, "amt", Totval, "disper", L.Num("TRD_DIS"), "disamt", Idis, "odis", Odis, "stper", Tax, "tax", Itax, "sgst", Sgst, "cgst", Cgst, "igst", Igst,
@@ -166,14 +176,14 @@ Partial Public Class DBService
                     Next
                     ' Delivery notes in the bill are invoiced now.
                     For Each L As XmlData In Lines
-                        If Not Dc AndAlso L.Num("TRD_SHID") <> 0 Then
+                        If Btyp = 0 AndAlso L.Num("TRD_SHID") <> 0 Then
                             Run(Cn, "update dcsalhead set sh_conflg = 1 where sh_id = @id", "id", CLng(L.Num("TRD_SHID")))
                             Run(Cn, "update dcsaldet set sd_conflg = 1 where sd_shid = @id", "id", CLng(L.Num("TRD_SHID")))
                             Run(Cn, "update stomas set st_dcqty = coalesce(st_dcqty, 0) - d.q from (select sd_stid, sum(coalesce(sd_qty, 0) + coalesce(sd_frq, 0)) as q from dcsaldet " &
                                 "where sd_shid = @id group by sd_stid) d where stomas.st_id = d.sd_stid", "id", CLng(L.Num("TRD_SHID")))
                         End If
                     Next
-                    If Not Dc Then SalesPost(Cn, B, Salid, Billno, Brcod, Brid, Bdt, Usr, Paydet, AddlessDet, Post)
+                    If Btyp = 0 Then SalesPost(Cn, B, Salid, Billno, Brcod, Brid, Bdt, Usr, Paydet, AddlessDet, Post)
                     Tr.Commit()
                     Return Billno
                 End Using
@@ -376,6 +386,13 @@ Partial Public Class DBService
             Console.Error.WriteLine("fsCancelBill: " & ex.Message)
             Return ex.Message
         End Try
+    End Function
+
+    ''' <summary>A saved branch transfer's lines with its head, for its print (Billing's View_TFRBill).</summary>
+    Public Function fvRptTFRbill(ByVal sConnStr As String, ByVal Billno As String, ByVal Brcod As String, ByVal Typ As Integer, ByVal wusr As String, ByVal wpwd As String) As DataSet
+        Return GetDataSet(sConnStr, "select h.sh_no, h.sh_dt, h.sh_brcod, h.sh_cucod as sh_tobrcod, h.sh_amt, " &
+            "d.sd_slno, d.sd_pc, d.sd_pn, d.sd_qty / coalesce(nullif(d.sd_bun, 0), 1) as sd_qty, d.sd_srt, d.sd_amt " &
+            "from tfrhead h join tfrdet d on d.sd_shid = h.sh_id where h.sh_no = @no and h.sh_brcod = @br order by d.sd_slno", "no", Trim(Billno), "br", Trim(Brcod))
     End Function
 
     Private Shared Function SalesTxt(ByVal Row As XmlNode, ByVal Name As String) As String

@@ -184,3 +184,10 @@ create table voids (
     vo_comp citext,
     vo_dt timestamp default now()
 );
+
+-- Branch transfers (Billing's Branch Transfer mode): the same lines, sh_cucod the branch the stock
+-- goes to.
+create table tfrhead (like salhead including defaults including identity);
+alter table tfrhead add primary key (sh_id);
+create table tfrdet (like saldet including defaults including identity);
+alter table tfrdet add primary key (sd_id);
