@@ -37,8 +37,8 @@ Partial Public Class JOBCONVERSION
             SpDt.TableName = "Table"
             SpDt.WriteXml(HdrSp)
             With RctData
-                ' CDate parses the picker's display text with the current culture.
-                .Trhbilldt = CDate(DtpBdt.Text)
+                ' The bill date is the picker's value.
+                .Trhbilldt = DtpBdt.Value
                 .Trhsucod = txtSupCode.Text
                 .Trhbc = txtBranch.Text
                 .Trhvn = txtVouNo.Text
@@ -62,7 +62,7 @@ Partial Public Class JOBCONVERSION
 
         Nogroup = False
         NewProd = False
-        DtpBdt.Text = Now()
+        DtpBdt.Value = Now()
         txtSupCode.Text = ""
         lblSuplier.Text = ""
         LblTot.Text = ""

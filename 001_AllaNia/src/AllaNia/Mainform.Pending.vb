@@ -250,30 +250,9 @@ Partial Public Class Mainform
         form.Show()
     End Sub
 
-    ' from Mainform.4.vb: StockLedger
-    Private Sub StockLedgerToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StockLedgerToolStripMenuItem.Click
-        Dim form As New StockLedger
-        form.MdiParent = Me
-        form.Show()
-    End Sub
-
     ' from Mainform.4.vb: ComboLedger
     Private Sub ComboLedgerToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboLedgerToolStripMenuItem.Click
         Dim form As New ComboLedger
-        form.MdiParent = Me
-        form.Show()
-    End Sub
-
-    ' from Mainform.4.vb: BranchwiseStock
-    Private Sub BranchWiseStockToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BranchWiseStockToolStripMenuItem.Click
-        Dim form As New BranchwiseStock
-        form.MdiParent = Me
-        form.Show()
-    End Sub
-
-    ' from Mainform.4.vb: ExpList
-    Private Sub ExpiryListToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExpiryListToolStripMenuItem.Click
-        Dim form As New ExpList
         form.MdiParent = Me
         form.Show()
     End Sub
@@ -337,13 +316,6 @@ Partial Public Class Mainform
         m.Show()
     End Sub
 
-    ' from Mainform.5.vb: JobStockStatement
-    Private Sub JobStockStatementToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles JobStockStatementToolStripMenuItem.Click
-        Dim j As New JobStockStatement
-        j.MdiParent = Me
-        j.Show()
-    End Sub
-
     ' from Mainform.5.vb: QuotDetReg
     Private Sub QtnDetReg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles QtnDetReg.Click
         Dim q As New QuotDetReg
@@ -385,27 +357,6 @@ Partial Public Class Mainform
         Dim x As New SalesFlash
         x.MdiParent = Me
         x.Show()
-    End Sub
-
-    ' from Mainform.5.vb: StkAdjListNew
-    Private Sub StockAdjustmentReportToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StockAdjustmentReportToolStripMenuItem.Click
-        Dim ds As New StkAdjListNew
-        ds.MdiParent = Me
-        ds.Show()
-    End Sub
-
-    ' from Mainform.5.vb: BatchstockNew
-    Private Sub BatchwiseStockStatementToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BatchwiseStockStatementToolStripMenuItem.Click
-        Dim ds As New BatchstockNew
-        ds.MdiParent = Me
-        ds.Show()
-    End Sub
-
-    ' from Mainform.5.vb: BranchwiseStock
-    Private Sub BranchWiseStockToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BranchWiseStockToolStripMenuItem1.Click
-        Dim ds As New BranchwiseStock
-        ds.MdiParent = Me
-        ds.Show()
     End Sub
 
     ' from Mainform.5.vb: PendPuOrd
@@ -450,20 +401,6 @@ Partial Public Class Mainform
         s.Show()
     End Sub
 
-    ' from Mainform.5.vb: IndentReport
-    Private Sub IndentReportToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles IndentReportToolStripMenuItem.Click
-        Dim s As New IndentReport
-        s.MdiParent = Me
-        s.Show()
-    End Sub
-
-    ' from Mainform.5.vb: IndentDeletion
-    Private Sub IndentDel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles IndentDel.Click
-        Dim s As New IndentDeletion
-        s.MdiParent = Me
-        s.Show()
-    End Sub
-
     ' from Mainform.5.vb: GlobalStock
     Private Sub FirmwiseStock_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FirmwiseStock.Click
         Dim frmGS As New GlobalStock
@@ -478,23 +415,9 @@ Partial Public Class Mainform
         frm1.Show()
     End Sub
 
-    ' from Mainform.5.vb: GSTR1HSNNEW
-    Private Sub GSTR1HSNToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GSTR1HSNToolStripMenuItem.Click
-        Dim ds As New GSTR1HSNNEW
-        ds.MdiParent = Me
-        ds.Show()
-    End Sub
-
     ' from Mainform.5.vb: Backup
     Private Sub BackupToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BackupToolStripMenuItem.Click
         Dim frm1 As New Backup
-        frm1.MdiParent = Me
-        frm1.Show()
-    End Sub
-
-    ' from Mainform.5.vb: EINVUpload
-    Private Sub Einv_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Einv.Click
-        Dim frm1 As New EINVUpload
         frm1.MdiParent = Me
         frm1.Show()
     End Sub
@@ -518,100 +441,6 @@ Partial Public Class Mainform
         Dim C As New Redeem
         C.MdiParent = Me
         C.Show()
-    End Sub
-
-    ' from Mainform.4.vb: Purchase
-    Private Sub GRNEntryToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GRNEntryToolStripMenuItem.Click
-        ' GRN entry is entered through the Purchase form.
-        Dim form As New Purchase
-        form.MdiParent = Me
-        form.Show()
-    End Sub
-
-    ' from Mainform.4.vb: Billing
-    Private Sub BillingToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BillingToolStripMenuItem.Click
-        Dim form As New Billing
-        form.MdiParent = Me
-        ' Billing mode uses index 0 and keeps the caption from the designer. Only the DC and
-        ' branch transfer entries overwrite LblCaption.
-        form.CmbBtyp.SelectedIndex = 0
-        form.Show()
-    End Sub
-
-    ' from Mainform.4.vb: Billing
-    Private Sub DCToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DCToolStripMenuItem.Click
-        Dim form As New Billing
-        form.MdiParent = Me
-        ' Billing serves three modes chosen by CmbBtyp: index 0 is billing, 1 is branch transfer
-        ' and 2 is DC. The index is set before Show, so the combo already holds it when the form's
-        ' Load runs. An index at or beyond the combo's item count throws
-        ' ArgumentOutOfRangeException.
-        form.CmbBtyp.SelectedIndex = 2
-        form.LblCaption.Text = "DC"
-        form.Show()
-    End Sub
-
-    ' from Mainform.4.vb: Billing
-    Private Sub BranchTransferToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BranchTransfer.Click
-        Dim form As New Billing
-        form.MdiParent = Me
-        ' Branch transfer mode of the shared Billing form. The caption is changed here so the user
-        ' can tell this window apart from plain billing.
-        form.CmbBtyp.SelectedIndex = 1
-        form.LblCaption.Text = "BRANCH TRANSFER"
-        form.Show()
-    End Sub
-
-    ' from Mainform.4.vb: LPONEW
-    Private Sub LPOToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LPOToolStripMenuItem.Click
-        ' The LPO menu opens LPONEW.
-        Dim form As New LPONEW
-        form.MdiParent = Me
-        form.Show()
-    End Sub
-
-    ' from Mainform.4.vb: Indent
-    Private Sub BranchIndentToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BranchIndentToolStripMenuItem.Click
-        ' Branch indent opens the Indent form.
-        Dim form As New Indent
-        form.MdiParent = Me
-        form.Show()
-    End Sub
-
-    ' from Mainform.5.vb: RFP
-    Private Sub ReToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReToolStripMenuItem.Click
-        Dim f As New RFP
-        f.MdiParent = Me
-        f.Show()
-    End Sub
-
-    ' from Mainform.5.vb: JOBISSUE
-    Private Sub JobIssueToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles JobIssueToolStripMenuItem.Click
-        Dim JI As New JOBISSUE
-        JI.MdiParent = Me
-        JI.Show()
-    End Sub
-
-    ' from Mainform.5.vb: POSNEW
-    Private Sub POSBillingToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles POSBillingToolStripMenuItem.Click
-        Dim frm1 As New POSNEW
-        frm1.MdiParent = Me
-        frm1.Show()
-    End Sub
-
-    ' from Mainform.5.vb: GSTR1B2B
-    Private Sub GSTR1B2BToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GSTR1B2BToolStripMenuItem.Click
-        Dim ds As New GSTR1B2B
-        ds.MdiParent = Me
-        ds.Show()
-
-    End Sub
-
-    ' from Mainform.5.vb: GSTR1B2CS
-    Private Sub GSTR1B2CSToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GSTR1B2CSToolStripMenuItem.Click
-        Dim ds As New GSTR1B2CS
-        ds.MdiParent = Me
-        ds.Show()
     End Sub
 
 End Class

@@ -1,0 +1,308 @@
+' Stand-in for the DBService web service: the web methods of the purchase and stock reports. The
+' account-side purchase register (AcPurRegNew) and purchase return register (AcPretRegNew) read the
+' purchase vouchers ('04': supplier credited on line 0, purchase and tax heads debited) and purchase
+' return vouchers ('06': supplier debited, heads credited) of the ledger table
+' (sql/accounts.vouchers.sql) with the accounts (acmas, acaddress). The stock reports are given the
+' inventory catalog (m_InvConstring); the products (promas) and their stock batches (stomas) are in
+' the accounts catalog of the same year (sql/accounts.products.sql), which the master's yearmas names.
+' The stock statement, ledger and movement and the non-moving items take the stock's movements from
+' the sales and delivery note lines (sql/accounts.Sales.sql) and the posted stock adjustments
+' (sql/accounts.Purchase.sql); the indent report reads the branch indents (sql/accounts.Purchase.sql).
+Imports System.Xml
+Imports Npgsql
+
+Namespace allaNia.DBService
+Partial Public Class DBService
+
+#Region "Purchase and purchase return registers (ledger)"
+    ' The head lines of the register's vouchers: type @vtyp, side @tc, in the dates and branch.
+    Private Const PurRegLines As String = "from ledger l join acmas a on a.ac_id = l.le_acid " &
+        "where l.le_vtyp = @vtyp and l.le_tc = @tc and l.le_dt >= @f and l.le_dt < @t and (@bc = '' or l.le_bc = @bc) "
+
+    ''' <summary>The register's heads: each account its vouchers' lines post to (LE_COD, AC_NM).</summary>
+    Private Function PurRegHeads(ByVal Scon As String, ByVal Vtyp As String, ByVal Tc As String, ByVal Dtfr As String, ByVal Dtto As String, ByVal Brcod As String) As DataSet
+        Return GetDataSet(Scon, "select l.le_cod as ""LE_COD"", min(a.ac_nm) as ""AC_NM"" " & PurRegLines &
+            "and l.le_sn > 0 group by l.le_cod order by l.le_cod",
+            "vtyp", Vtyp, "tc", Tc, "f", StmDate(Dtfr), "t", StmDate(Dtto).AddDays(1), "bc", UCase(Trim(Brcod)))
+    End Function
+
+    ''' <summary>The register's lines in date and voucher order (LE_VTYP, LE_VN, LE_DT, LE_RN, LE_COD, LE_AMT).</summary>
+    Private Function PurRegGrid(ByVal Scon As String, ByVal Vtyp As String, ByVal Tc As String, ByVal Dtfr As String, ByVal Dtto As String, ByVal Brcod As String) As DataSet
+        Return GetDataSet(Scon, "select l.le_vtyp as ""LE_VTYP"", l.le_vn as ""LE_VN"", l.le_dt as ""LE_DT"", l.le_rn as ""LE_RN"", " &
+            "l.le_cod as ""LE_COD"", l.le_amt as ""LE_AMT"" " & PurRegLines &
+            "and l.le_sn > 0 order by l.le_dt, l.le_vtyp, l.le_vn, l.le_sn",
+            "vtyp", Vtyp, "tc", Tc, "f", StmDate(Dtfr), "t", StmDate(Dtto).AddDays(1), "bc", UCase(Trim(Brcod)))
+    End Function
+
+    ''' <summary>The party of one voucher: the account on side Tc of its line 0, with its registration number.</summary>
+    Private Function PurRegParty(ByVal SC As String, ByVal VN As Double, ByVal VTYP As String, ByVal Tc As String) As DataSet
+        Return GetDataSet(SC, "select a.ac_nm, d.ad_stno from ledger l join acmas a on a.ac_id = l.le_acid " &
+            "left join acaddress d on d.ad_acid = a.ac_id where l.le_vtyp = @vtyp and l.le_vn = @vn and l.le_tc = @tc " &
+            "order by l.le_sn limit 1", "vtyp", Trim(VTYP), "vn", VN, "tc", Tc)
+    End Function
+
+    Public Function fvGetACPURreghead(ByVal Scon As String, ByVal Dtfr As String, ByVal Dtto As String, ByVal Brcod As String) As DataSet
+        Return PurRegHeads(Scon, "04", "1", Dtfr, Dtto, Brcod)
+    End Function
+
+    Public Function fvGetRptACPURREG(ByVal SC As String, ByVal FromDt As String, ByVal ToDt As String, ByVal Brcod As String) As DataSet
+        Return PurRegGrid(SC, "04", "1", FromDt, ToDt, Brcod)
+    End Function
+
+    Public Function fvGetRptACPURREGCR(ByVal SC As String, ByVal VN As Double, ByVal VTYP As String) As DataSet
+        Return PurRegParty(SC, VN, VTYP, "2")
+    End Function
+
+    Public Function fvGetACPRETreghead(ByVal Scon As String, ByVal Dtfr As String, ByVal Dtto As String, ByVal Brcod As String) As DataSet
+        Return PurRegHeads(Scon, "06", "2", Dtfr, Dtto, Brcod)
+    End Function
+
+    Public Function fvGetRptACPRETREG(ByVal SC As String, ByVal FromDt As String, ByVal ToDt As String, ByVal Brcod As String) As DataSet
+        Return PurRegGrid(SC, "06", "2", FromDt, ToDt, Brcod)
+    End Function
+
+    Public Function fvGetRptACPRETREGDR(ByVal SC As String, ByVal VN As Double, ByVal VTYP As String) As DataSet
+        Return PurRegParty(SC, VN, VTYP, "1")
+    End Function
+#End Region
+
+#Region "Stock reports (promas, stomas)"
+    ''' <summary>The accounts catalog of the year whose inventory catalog InvCon names (yearmas.i_data).</summary>
+    Private Function StockCon(ByVal InvCon As String) As String
+        Dim Inv As String = CatalogOf(InvCon)
+        Using Cn As NpgsqlConnection = Connect("Initial Catalog=ALLANIAMAS")
+            Dim Ac As Object = Scalar(Cn, "select yr_database from yearmas where i_data = @inv and coalesce(yr_database, '') <> '' limit 1", "inv", Inv)
+            If Ac Is Nothing OrElse IsDBNull(Ac) Then Return InvCon
+            Return "Initial Catalog=" & Trim(CStr(Ac))
+        End Using
+    End Function
+
+    ' The list a stock report is chosen by: C companies (PM_CC), G groups (PM_IG), T sub groups (PM_SG).
+    Private Function StockListOf(ByVal Opt As String) As String()
+        Select Case UCase(Trim(Opt))
+            Case "G" : Return New String() {"genmas", "ge_cod", "ge_nm", "pm_ig"}
+            Case "T" : Return New String() {"sgroup", "sg_cod", "sg_nm", "pm_sg"}
+            Case Else : Return New String() {"commas", "cm_cod", "cm_nm", "pm_cc"}
+        End Select
+    End Function
+
+    ''' <summary>The codes ticked (Sel) in the list the client sends as DataTable XML (code, Name, Sel).</summary>
+    Private Function StockListCodes(ByVal List As String) As String()
+        Dim Codes As New List(Of String)
+        If Trim(List) = "" Then Return Codes.ToArray()
+        Dim Doc As New XmlDocument
+        Doc.LoadXml(List)
+        For Each N As XmlNode In Doc.DocumentElement.ChildNodes
+            Dim C As XmlNode = N.Item("code")
+            Dim Sel As XmlNode = N.Item("Sel")
+            If C Is Nothing Then Continue For
+            If Sel IsNot Nothing AndAlso LCase(Trim(Sel.InnerText)) <> "true" Then Continue For
+            Codes.Add(UCase(Trim(C.InnerText)))
+        Next
+        Return Codes.ToArray()
+    End Function
+
+    ''' <summary>The companies (C), groups (G) or sub groups (T) a stock report lists: code, Name.</summary>
+    Public Function fvGetRPTLIST(ByVal sCons As String, ByVal Opt As String, ByVal Wusr As String, ByVal Wpwd As String) As DataSet
+        Dim L() As String = StockListOf(Opt)
+        Return GetDataSet(StockCon(sCons), "select " & L(1) & " as code, " & L(2) & " as ""Name"" from " & L(0) & " order by " & L(2))
+    End Function
+
+    ''' <summary>
+    ''' The batch-wise stock: each batch in stock (stomas, quantity in loose units) of the products of
+    ''' the ticked companies, groups or sub groups, in branch Brcod ("" every branch), received by Dt.
+    ''' </summary>
+    Public Function fvGetBatchStock(ByVal Scon As String, ByVal Dt As String, ByVal Opt As String, ByVal List As String, ByVal Brcod As String, ByVal wusr As String, ByVal wpwd As String) As DataSet
+        Dim L() As String = StockListOf(Opt)
+        Return GetDataSet(StockCon(Scon), "select coalesce(g." & L(2) & ", p." & L(3) & ") as ""NAME"", p.pm_cod as ""PM_COD"", p.pm_nm, " &
+            "coalesce(p.pm_un, 1) as pm_un, s.st_brcod, s.st_bn, s.st_exp, s.st_rn, s.st_bdt, s.st_qty, s.st_prt, s.st_srt, s.st_mrp, " &
+            "s.st_qty * coalesce(s.st_prt, 0) / case when coalesce(p.pm_un, 0) = 0 then 1 else p.pm_un end as st_value " &
+            "from stomas s join promas p on p.pm_cod = s.st_cod left join " & L(0) & " g on g." & L(1) & " = p." & L(3) & " " &
+            "where s.st_qty <> 0 and upper(p." & L(3) & "::text) = any(@codes) and (@bc = '' or s.st_brcod = @bc) " &
+            "and (s.st_dt is null or s.st_dt < @dt) order by 1, p.pm_nm, s.st_id",
+            "codes", StockListCodes(List), "bc", UCase(Trim(Brcod)), "dt", StmDate(Dt).AddDays(1))
+    End Function
+    ' An expiry as stomas keeps it (dd-MM-yyyy, dd/MM/yyyy or yyyy-MM-dd text), as a date.
+    Private Const StockExpiry As String = "(case when s.st_exp ~ '^[0-9]{1,2}[-/][0-9]{1,2}[-/][0-9]{4}' then to_date(replace(s.st_exp::text, '/', '-'), 'DD-MM-YYYY') " &
+        "when s.st_exp ~ '^[0-9]{4}[-/][0-9]{1,2}[-/][0-9]{1,2}' then to_date(replace(s.st_exp::text, '/', '-'), 'YYYY-MM-DD') end)::timestamp"
+
+    ''' <summary>
+    ''' The expiry list: each batch in stock in branch Brcod ("" every branch) whose expiry falls from
+    ''' Dtf to Dtt; Opt 1 only the batches bought from supplier sCode (ST_SUP).
+    ''' </summary>
+    Public Function fvGetExpList(ByVal sCons As String, ByVal Dtf As String, ByVal Dtt As String, ByVal Opt As Integer, ByVal sCode As String, ByVal Brcod As String, ByVal Wusr As String, ByVal Wpwd As String) As DataSet
+        Return GetDataSet(StockCon(sCons), "select p.pm_cod, p.pm_nm, s.st_brcod, s.st_bn, " & StockExpiry & " as st_expdt, " &
+            "s.st_qty / case when coalesce(p.pm_un, 0) = 0 then 1 else p.pm_un end as st_qty, s.st_prt, s.st_mrp, s.st_sup, a.ac_nm " &
+            "from stomas s join promas p on p.pm_cod = s.st_cod left join acmas a on a.ac_cod = s.st_sup " &
+            "where s.st_qty <> 0 and " & StockExpiry & " between @f and @t and (@bc = '' or s.st_brcod = @bc) " &
+            "and (@opt <> 1 or s.st_sup = @sup) order by 5, p.pm_nm",
+            "f", StmDate(Dtf), "t", StmDate(Dtt), "bc", UCase(Trim(Brcod)), "opt", Opt, "sup", Trim(sCode))
+    End Function
+    ''' <summary>
+    ''' The branch-wise stock: per product of the ticked companies, groups or sub groups and per
+    ''' branch, the stock (stomas, in loose units) of the batches received by Dt.
+    ''' </summary>
+    Public Function fvGetBranchStockstatement(ByVal Scon As String, ByVal Dt As String, ByVal Opt As String, ByVal List As String, ByVal wusr As String, ByVal wpwd As String) As DataSet
+        Dim L() As String = StockListOf(Opt)
+        Return GetDataSet(StockCon(Scon), "select coalesce(min(g." & L(2) & "), p." & L(3) & ") as ""NAME"", p.pm_cod, p.pm_nm, coalesce(p.pm_un, 1) as pm_un, " &
+            "s.st_brcod, sum(s.st_qty) as st_qty from stomas s join promas p on p.pm_cod = s.st_cod " &
+            "left join " & L(0) & " g on g." & L(1) & " = p." & L(3) & " " &
+            "where upper(p." & L(3) & "::text) = any(@codes) and (s.st_dt is null or s.st_dt < @dt) " &
+            "group by p." & L(3) & ", p.pm_cod, p.pm_nm, p.pm_un, s.st_brcod having sum(s.st_qty) <> 0 order by 1, p.pm_nm, s.st_brcod",
+            "codes", StockListCodes(List), "dt", StmDate(Dt).AddDays(1))
+    End Function
+    ''' <summary>
+    ''' The stock adjustment register: the lines of the posted stock adjustments (adjhead, adjdet of
+    ''' sql/accounts.Purchase.sql) dated Dtfr to Dtto in branch Brcod ("" every branch), each with the
+    ''' packs and loose units added and taken off, the net in loose units and its value at the rate.
+    ''' </summary>
+    Public Function fvGetStkAdjReg(ByVal S As String, ByVal Dtfr As String, ByVal Dtto As String, ByVal Brcod As String) As DataSet
+        Return GetDataSet(S, "select h.ah_billno, h.ah_dt, h.ah_brcod, d.ad_slno, d.ad_cod, p.pm_nm, coalesce(nullif(p.pm_un, 0), 1) as pm_un, st.st_bn, " &
+            "d.ad_rate, d.ad_aqty, d.ad_alqty, d.ad_mqty, d.ad_mlqty, " &
+            "(d.ad_aqty - d.ad_mqty) * coalesce(nullif(p.pm_un, 0), 1) + d.ad_alqty - d.ad_mlqty as ad_netqty, " &
+            "((d.ad_aqty - d.ad_mqty) + (d.ad_alqty - d.ad_mlqty) / coalesce(nullif(p.pm_un, 0), 1)) * coalesce(d.ad_rate, 0) as ad_value " &
+            "from adjhead h join adjdet d on d.ad_vn = h.ah_vn left join promas p on p.pm_cod = d.ad_cod left join stomas st on st.st_id = d.ad_stid " &
+            "where h.ah_flg = 'Y' and h.ah_dt >= @f and h.ah_dt < @t and (@bc = '' or h.ah_brcod = @bc) " &
+            "order by h.ah_dt, h.ah_brcod, h.ah_vn, d.ad_slno",
+            "f", StmDate(Dtfr), "t", StmDate(Dtto).AddDays(1), "bc", UCase(Trim(Brcod)))
+    End Function
+    ''' <summary>
+    ''' The indent report: the lines of the branch indents (brindent, brindentdet of
+    ''' sql/accounts.Purchase.sql) dated Dtf to Dtto; Opt 0 every indent, 1 the pending ones, 2 the
+    ''' approved ones; store 0 the indents of branch Brcod, 1 those of every branch.
+    ''' </summary>
+    Public Function fvGetIndentReport(ByVal SC As String, ByVal Dtf As String, ByVal Dtto As String, ByVal Opt As Integer, ByVal Brcod As String, ByVal store As Integer) As DataSet
+        Return GetDataSet(SC, "select h.bi_vno, h.bi_dt, h.bi_brcod, b.br_nm, a.ac_nm, d.bi_sno, d.bi_pmcod, p.pm_nm, p.pm_un, d.bi_stk, d.bi_qty, d.bi_rt, " &
+            "d.bi_qty * coalesce(d.bi_rt, 0) as bi_value, case when h.bi_flg = 'A' then 'Approved' else 'Pending' end as bi_status " &
+            "from brindent h join brindentdet d on d.bi_brcod = h.bi_brcod and d.bi_vno = h.bi_vno " &
+            "left join promas p on p.pm_cod = d.bi_pmcod left join acmas a on a.ac_cod = h.bi_sucod left join brmas b on b.br_cod = h.bi_brcod " &
+            "where h.bi_dt >= @f and h.bi_dt < @t and (@store = 1 or h.bi_brcod = @bc) " &
+            "and (@opt = 0 or (@opt = 1 and h.bi_flg <> 'A') or (@opt = 2 and h.bi_flg = 'A')) " &
+            "order by h.bi_dt, h.bi_brcod, h.bi_vno, d.bi_sno",
+            "f", StmDate(Dtf), "t", StmDate(Dtto).AddDays(1), "store", store, "bc", UCase(Trim(Brcod)), "opt", Opt)
+    End Function
+    ''' <summary>
+    ''' The non-moving items: the products in stock in branch Brcod ("" every branch) whose last issue
+    ''' (PM_LID or their last sale in saldet) is before FromDt or never was, of company (Opt C), group
+    ''' (G), sub group (T) or supplier (S) Grcod ("" every one); with the last receipt (PM_LRD or the
+    ''' latest batch date), the stock in packs and its value at the purchase rate.
+    ''' </summary>
+    Public Function fvRPTNonMov(ByVal sConnStr As String, ByVal FromDt As String, ByRef Brcod As String, ByVal Grcod As String, ByVal Opt As String) As DataSet
+        Dim L() As String
+        If UCase(Trim(Opt)) = "S" Then
+            L = New String() {"acmas", "ac_cod", "ac_nm", "pm_sup"}
+        Else
+            L = StockListOf(Opt)
+        End If
+        Return GetDataSet(sConnStr, "select * from (select p.pm_cod as ""PM_COD"", p.pm_nm as ""PM_NM"", " &
+            "coalesce(p.pm_lrd, max(s.st_dt)) as ""PM_LRD"", " &
+            "greatest(p.pm_lid, (select max(d.sd_dt) from saldet d where d.sd_pc = p.pm_cod and (@bc = '' or d.sd_brcod = @bc))) as ""PM_LID"", " &
+            "sum(s.st_qty) / coalesce(nullif(p.pm_un, 0), 1) as st_qty, sum(s.st_qty * coalesce(s.st_prt, 0)) / coalesce(nullif(p.pm_un, 0), 1) as st_val, " &
+            "coalesce(min(g." & L(2) & "), p." & L(3) & ") as cm_nm " &
+            "from promas p join stomas s on s.st_cod = p.pm_cod left join " & L(0) & " g on g." & L(1) & " = p." & L(3) & " " &
+            "where (@bc = '' or s.st_brcod = @bc) and (@code = '' or p." & L(3) & " = @code) " &
+            "group by p.pm_id, p.pm_cod, p.pm_nm, p.pm_un, p.pm_lrd, p.pm_lid, p." & L(3) & ") x " &
+            "where x.""PM_LID"" is null or x.""PM_LID"" < @f order by x.cm_nm, x.""PM_NM""",
+            "bc", UCase(Trim(Brcod)), "code", Trim(Grcod), "f", StmDate(FromDt))
+    End Function
+    ' A stock report's movements in branch @bc ("" every branch), in loose units, each with its date:
+    ' the sales and delivery note lines that took stock from a batch (saldet, dcsaldet of
+    ' sql/accounts.Sales.sql; issues, with their value at the selling rate) and the posted stock
+    ' adjustments (adjhead, adjdet of sql/accounts.Purchase.sql; other receipts and other issues).
+    Private Const StockMoves As String = "mv as (" &
+        "select sd_pc as cod, sd_dt as dt, sd_no::text as vno, 'Sales' as typ, 0::float8 as rct, 0::float8 as othrct, " &
+        "coalesce(sd_qty, 0) + coalesce(sd_frq, 0) as iss, 0::float8 as othiss, coalesce(sd_qty, 0) * coalesce(sd_srt, 0) as issval " &
+        "from saldet where coalesce(sd_stid, 0) <> 0 and (@bc = '' or sd_brcod = @bc) " &
+        "union all select sd_pc, sd_dt, sd_no::text, 'Delivery Note', 0, 0, coalesce(sd_qty, 0) + coalesce(sd_frq, 0), 0, coalesce(sd_qty, 0) * coalesce(sd_srt, 0) " &
+        "from dcsaldet where coalesce(sd_stid, 0) <> 0 and (@bc = '' or sd_brcod = @bc) " &
+        "union all select d.ad_cod, h.ah_dt, h.ah_billno::text, 'Stock Adjustment', 0, " &
+        "greatest((d.ad_aqty - d.ad_mqty) * coalesce(nullif(p.pm_un, 0), 1) + d.ad_alqty - d.ad_mlqty, 0), 0, " &
+        "greatest(-((d.ad_aqty - d.ad_mqty) * coalesce(nullif(p.pm_un, 0), 1) + d.ad_alqty - d.ad_mlqty), 0), 0 " &
+        "from adjhead h join adjdet d on d.ad_vn = h.ah_vn left join promas p on p.pm_cod = d.ad_cod " &
+        "where h.ah_flg = 'Y' and (@bc = '' or h.ah_brcod = @bc))"
+
+    ''' <summary>
+    ''' The stock statement: per product of the ticked companies, groups or sub groups, in branch Brcod,
+    ''' its stock at the end of Dt (opening), its receipts, other receipts, issues and other issues
+    ''' from dtf to dtt and its stock at the end of dtt (closing), in loose units, valued at the
+    ''' product's purchase rate (issues at the selling rate). A day's stock is the batches' stock now
+    ''' (stomas) less the movements after it.
+    ''' </summary>
+    Public Function fvGetStockstatement(ByVal Scon As String, ByVal Dt As String, ByVal dtf As String, ByVal dtt As String, ByVal Opt As String, ByVal List As String, ByVal Brcod As String, ByVal wusr As String, ByVal wpwd As String) As DataSet
+        Dim L() As String = StockListOf(Opt)
+        Return GetDataSet(StockCon(Scon), "with " & StockMoves & ", " &
+            "st as (select st_cod, sum(coalesce(st_qty, 0)) as qty from stomas where (@bc = '' or st_brcod = @bc) group by st_cod), " &
+            "m as (select cod, sum(case when dt >= @o then rct + othrct - iss - othiss else 0 end) as aftop, " &
+            "sum(case when dt >= @c then rct + othrct - iss - othiss else 0 end) as aftcl, " &
+            "sum(case when dt >= @o and dt < @c then rct else 0 end) as rct, sum(case when dt >= @o and dt < @c then othrct else 0 end) as othrct, " &
+            "sum(case when dt >= @o and dt < @c then iss else 0 end) as iss, sum(case when dt >= @o and dt < @c then othiss else 0 end) as othiss, " &
+            "sum(case when dt >= @o and dt < @c then issval else 0 end) as issval from mv group by cod), " &
+            "x as (select coalesce(g." & L(2) & ", p." & L(3) & ") as ""NAME"", p.pm_cod as code, p.pm_cod as ""PM_COD"", p.pm_barcode as ""PM_BARCODE"", " &
+            "p.pm_hsn as ""PM_HSN"", p.pm_nm, coalesce(nullif(p.pm_un, 0), 1) as pm_un, p.pm_rck, coalesce(p.pm_prt, 0) as prt, " &
+            "coalesce(st.qty, 0) - coalesce(m.aftop, 0) as opqty, coalesce(m.rct, 0) as rctqty, 0::float8 as rctfqty, coalesce(m.othrct, 0) as othrctqty, " &
+            "coalesce(m.iss, 0) as issqty, coalesce(m.othiss, 0) as othissqty, coalesce(st.qty, 0) - coalesce(m.aftcl, 0) as clqty, coalesce(m.issval, 0) as issval " &
+            "from promas p left join st on st.st_cod = p.pm_cod left join m on m.cod = p.pm_cod left join " & L(0) & " g on g." & L(1) & " = p." & L(3) & " " &
+            "where upper(p." & L(3) & "::text) = any(@codes) and (st.st_cod is not null or m.cod is not null)) " &
+            "select ""NAME"", code, ""PM_COD"", ""PM_BARCODE"", ""PM_HSN"", pm_nm, pm_un, pm_rck, opqty, rctqty, rctfqty, othrctqty, issqty, othissqty, clqty, " &
+            "opqty / pm_un * prt as opprtval, rctqty / pm_un * prt as rctprtval, othrctqty / pm_un * prt as othrctprtval, issval as ""issSrtval"", " &
+            "othissqty / pm_un * prt as othissprtval, clqty / pm_un * prt as clprtval from x order by ""NAME"", pm_nm",
+            "bc", UCase(Trim(Brcod)), "codes", StockListCodes(List), "o", StmDate(Dt).AddDays(1), "c", StmDate(dtt).AddDays(1))
+    End Function
+    ''' <summary>
+    ''' The stock ledger of product Code in branch Brcod: its opening stock at the end of Dt, then each
+    ''' movement from dtf to dtt in date order with the receipts, issues and running balance, in packs
+    ''' (id, Product, Date, Particulars, VouNo, Receipts, Issues, Balance).
+    ''' </summary>
+    Public Function fvGetStockLEDGER(ByVal Scon As String, ByVal Dt As String, ByVal dtf As String, ByVal dtt As String, ByVal Code As String, ByVal Brcod As String, ByVal wusr As String, ByVal wpwd As String) As DataSet
+        Return GetDataSet(StockCon(Scon), "with " & StockMoves & ", " &
+            "p as (select pm_cod, pm_nm, coalesce(nullif(pm_un, 0), 1) as un from promas where pm_cod = @code), " &
+            "op as (select coalesce((select sum(coalesce(st_qty, 0)) from stomas where st_cod = @code and (@bc = '' or st_brcod = @bc)), 0) - " &
+            "coalesce((select sum(rct + othrct - iss - othiss) from mv where cod = @code and dt >= @o), 0) as qty), " &
+            "l as (select 0 as id, @o - interval '1 day' as dt, 'Opening Stock' as typ, '' as vno, case when op.qty > 0 then op.qty else 0 end as rct, " &
+            "case when op.qty < 0 then -op.qty else 0 end as iss from op " &
+            "union all select row_number() over (order by dt, vno), dt, typ, vno, rct + othrct, iss + othiss from mv where cod = @code and dt >= @o and dt < @c) " &
+            "select l.id, p.pm_nm as ""Product"", l.dt as ""Date"", l.typ as ""Particulars"", l.vno as ""VouNo"", l.rct / p.un as ""Receipts"", l.iss / p.un as ""Issues"", " &
+            "sum(l.rct - l.iss) over (order by l.id) / p.un as ""Balance"" from l cross join p order by l.id",
+            "code", Trim(Code), "bc", UCase(Trim(Brcod)), "o", StmDate(Dt).AddDays(1), "c", StmDate(dtt).AddDays(1))
+    End Function
+    ''' <summary>
+    ''' The stock movement: per product of company (Opt C), group (G) or sub group (T) Code ("" every
+    ''' product) in branch Brcod, its stock at the end of Dt, its receipts and issues from dtf to dtt
+    ''' (other receipts and issues included), its stock at the end of dtt and the share of the stock
+    ''' on hand that moved (issues / (opening + receipts) %), the fastest moving first.
+    ''' </summary>
+    Public Function fvGetStockMovement(ByVal Scon As String, ByVal Dt As String, ByVal dtf As String, ByVal dtt As String, ByVal Opt As String, ByVal Code As String, ByVal Brcod As String, ByVal wusr As String, ByVal wpwd As String) As DataSet
+        Dim L() As String = StockListOf(Opt)
+        Return GetDataSet(StockCon(Scon), "with " & StockMoves & ", " &
+            "st as (select st_cod, sum(coalesce(st_qty, 0)) as qty from stomas where (@bc = '' or st_brcod = @bc) group by st_cod), " &
+            "m as (select cod, sum(case when dt >= @o then rct + othrct - iss - othiss else 0 end) as aftop, " &
+            "sum(case when dt >= @c then rct + othrct - iss - othiss else 0 end) as aftcl, " &
+            "sum(case when dt >= @o and dt < @c then rct + othrct else 0 end) as rct, sum(case when dt >= @o and dt < @c then iss + othiss else 0 end) as iss " &
+            "from mv group by cod), " &
+            "x as (select p.pm_cod, p.pm_nm, coalesce(nullif(p.pm_un, 0), 1) as un, coalesce(st.qty, 0) - coalesce(m.aftop, 0) as opqty, " &
+            "coalesce(m.rct, 0) as rctqty, coalesce(m.iss, 0) as issqty, coalesce(st.qty, 0) - coalesce(m.aftcl, 0) as clqty " &
+            "from promas p left join st on st.st_cod = p.pm_cod left join m on m.cod = p.pm_cod " &
+            "where (@code = '' or p." & L(3) & " = @code) and (st.st_cod is not null or m.cod is not null)) " &
+            "select pm_cod, pm_nm, opqty / un as opqty, rctqty / un as rctqty, issqty / un as issqty, clqty / un as clqty, " &
+            "case when opqty + rctqty > 0 then round((issqty * 100 / (opqty + rctqty))::numeric, 2)::float8 else 0 end as movper " &
+            "from x order by movper desc, pm_nm",
+            "bc", UCase(Trim(Brcod)), "code", Trim(Code), "o", StmDate(Dt).AddDays(1), "c", StmDate(dtt).AddDays(1))
+    End Function
+    ''' <summary>
+    ''' The combo ledger: each sale of a combo pack (combopack, combodet) dated dtf to dtt in branch
+    ''' Brcod, with the quantity of each of its items that went out with it (packs sold times the
+    ''' item's quantity in the pack).
+    ''' </summary>
+    Public Function fvGetCOMBOLEDGER(ByVal Scon As String, ByVal dtf As String, ByVal dtt As String, ByVal Brcod As String, ByVal wusr As String, ByVal wpwd As String) As DataSet
+        Return GetDataSet(StockCon(Scon), "select c.co_pmcod, cp.pm_nm as co_nm, d.sd_dt, d.sd_no, d.sd_brcod, " &
+            "(coalesce(d.sd_qty, 0) + coalesce(d.sd_frq, 0)) / coalesce(nullif(d.sd_bun, 0), 1) as co_qty, cd.cd_slno, cd.cd_pmcod, ip.pm_nm as cd_nm, " &
+            "(coalesce(d.sd_qty, 0) + coalesce(d.sd_frq, 0)) / coalesce(nullif(d.sd_bun, 0), 1) * coalesce(cd.cd_qty, 0) as cd_qty " &
+            "from saldet d join combopack c on c.co_pmcod = d.sd_pc join combodet cd on cd.cd_coid = c.co_id " &
+            "left join promas cp on cp.pm_cod = c.co_pmcod left join promas ip on ip.pm_cod = cd.cd_pmcod " &
+            "where d.sd_dt >= @f and d.sd_dt < @t and (@bc = '' or d.sd_brcod = @bc) order by c.co_pmcod, d.sd_dt, d.sd_no, d.sd_id, cd.cd_slno",
+            "f", StmDate(dtf), "t", StmDate(dtt).AddDays(1), "bc", UCase(Trim(Brcod)))
+    End Function
+#End Region
+
+End Class
+End Namespace
