@@ -1,0 +1,125 @@
+Imports System.ComponentModel
+Imports allaNia
+
+''' <summary>Branch-wise vouchers (Transactions > Branchwise …): grid rows entered into the
+''' screen's table, saved with CmdSave, read back from the ledger and by reloading the number.</summary>
+Public Class BranchVoucherTests
+    Private Shared Function AcId(code As String) As Double
+        Return CDbl(Q("select ac_id from acmas where ac_cod='" & code & "'").Rows(0)(0))
+    End Function
+
+    Private Shared Function BrId() As Double
+        Return CDbl(Q("select br_id from brmas where br_cod='HO'").Rows(0)(0))
+    End Function
+
+    <Fact>
+    Public Sub A_branchwise_receipt_debits_cash_with_the_total_and_credits_each_line()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Dim f = OpenFrom(Of BRRctvouXgrid)(m.branchwisereceiptvoucher)
+                   f.TxtCode.Text = "CASH"
+                   Call_(f, "TxtCode_Validating", f.TxtCode, New CancelEventArgs())
+                   Call_(f, "Txtvou_GotFocus", f.Txtvou, EventArgs.Empty)
+                   Dim vn = Val(f.Txtvou.Text)
+                   f.TxtBc.Text = "HO"
+                   Dim t = CType(Field(f, "SpDt"), DataTable)
+                   Dim r1 = t.NewRow() : r1("Sn") = 1 : r1("AcCode") = "C001" : r1("Branch") = "HO" : r1("RefNo") = "T2R1" : r1("CrAmount") = 120 : r1("Acid") = AcId("C001") : r1("Brid") = BrId() : t.Rows.Add(r1)
+                   Dim r2 = t.NewRow() : r2("Sn") = 2 : r2("AcCode") = "S001" : r2("Branch") = "HO" : r2("RefNo") = "T2R2" : r2("CrAmount") = 80 : r2("Acid") = AcId("S001") : r2("Brid") = BrId() : t.Rows.Add(r2)
+                   f.CmdSave.PerformClick()
+                   Dim led = Q("select le_sn, le_cod, le_tc, le_amt from ledger where le_vtyp='M1' and le_vn=" & vn & " order by le_sn")
+                   Assert.Equal(3, led.Rows.Count)
+                   Assert.Equal("CASH", led.Rows(0)("le_cod").ToString())
+                   Assert.Equal("1", led.Rows(0)("le_tc").ToString().Trim())
+                   Assert.Equal(200.0, CDbl(led.Rows(0)("le_amt")))
+                   Assert.Equal("C001", led.Rows(1)("le_cod").ToString())
+                   Assert.Equal("2", led.Rows(1)("le_tc").ToString().Trim())
+                   Assert.Equal(120.0, CDbl(led.Rows(1)("le_amt")))
+                   Assert.Equal("S001", led.Rows(2)("le_cod").ToString())
+                   Assert.Equal(80.0, CDbl(led.Rows(2)("le_amt")))
+                   f.Txtvou.Text = vn.ToString()
+                   Call_(f, "Txtvou_Validating", f.Txtvou, New CancelEventArgs())
+                   Dim back = CType(Field(f, "SpDt"), DataTable)
+                   Assert.Equal(2, back.Rows.Count)
+                   Assert.Equal("C001", back.Rows(0)("AcCode").ToString())
+                   Assert.Equal(80.0, CDbl(back.Rows(1)("CrAmount")))
+                   f.Close()
+               End Sub)
+    End Sub
+
+    ''' <summary>A grid line as the screen's table holds it.</summary>
+    Private Shared Sub Line(t As DataTable, sn As Integer, code As String, ref As String, ParamArray amounts() As Object)
+        Dim r = t.NewRow()
+        r("Sn") = sn : r("AcCode") = code : r("Branch") = "HO" : r("RefNo") = ref : r("Acid") = AcId(code) : r("Brid") = BrId()
+        For i = 0 To amounts.Length - 1 Step 2
+            r(CStr(amounts(i))) = amounts(i + 1)
+        Next
+        t.Rows.Add(r)
+    End Sub
+
+    <Fact>
+    Public Sub A_branchwise_payment_credits_the_bank_and_debits_each_line()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Dim f = OpenFrom(Of BRPayvouXgrid)(m.BranchwisePaymentvoucher)
+                   f.TxtCode.Text = "BANK1"
+                   Call_(f, "TxtCode_Validating", f.TxtCode, New CancelEventArgs())
+                   Call_(f, "Txtvou_GotFocus", f.Txtvou, EventArgs.Empty)
+                   Dim vn = Val(f.Txtvou.Text)
+                   f.TxtBc.Text = "HO"
+                   Line(CType(Field(f, "SpDt"), DataTable), 1, "S001", "T2P1", "DrAmount", 145.0)
+                   f.CmdSave.PerformClick()
+                   Dim led = Q("select le_cod, le_tc, le_amt from ledger where le_vtyp='M3' and le_vn=" & vn & " order by le_sn")
+                   Assert.Equal(2, led.Rows.Count)
+                   Assert.Equal("BANK1", led.Rows(0)("le_cod").ToString())
+                   Assert.Equal("2", led.Rows(0)("le_tc").ToString().Trim())
+                   Assert.Equal(145.0, CDbl(led.Rows(0)("le_amt")))
+                   Assert.Equal("S001", led.Rows(1)("le_cod").ToString())
+                   Assert.Equal("1", led.Rows(1)("le_tc").ToString().Trim())
+                   Assert.Equal(145.0, CDbl(led.Rows(1)("le_amt")))
+                   f.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub A_branchwise_journal_is_saved_as_MJ()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Dim f = OpenFrom(Of BrJVXgrid)(m.BranchwiseJournalVoucher)
+                   Call_(f, "Txtvou_GotFocus", f.Txtvou, EventArgs.Empty)
+                   Dim vn = Val(f.Txtvou.Text)
+                   f.TxtBc.Text = "HO"
+                   Dim t = CType(Field(f, "SpDt"), DataTable)
+                   Line(t, 1, "BANK1", "T2J1", "DrAmount", 66.0)
+                   Line(t, 2, "CASH", "T2J2", "CrAmount", 66.0)
+                   f.CmdSave.PerformClick()
+                   Dim led = Q("select le_cod, le_tc, le_amt from ledger where le_vtyp='MJ' and le_vn=" & vn & " order by le_sn")
+                   Assert.Equal(2, led.Rows.Count)
+                   Assert.Equal("BANK1", led.Rows(0)("le_cod").ToString())
+                   Assert.Equal("1", led.Rows(0)("le_tc").ToString().Trim())
+                   Assert.Equal(66.0, CDbl(led.Rows(0)("le_amt")))
+                   Assert.Equal("CASH", led.Rows(1)("le_cod").ToString())
+                   Assert.Equal("2", led.Rows(1)("le_tc").ToString().Trim())
+                   f.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub An_unbalanced_branchwise_journal_is_refused()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Dim f = OpenFrom(Of BrJVXgrid)(m.BranchwiseJournalVoucher)
+                   Call_(f, "Txtvou_GotFocus", f.Txtvou, EventArgs.Empty)
+                   Dim vn = Val(f.Txtvou.Text)
+                   f.TxtBc.Text = "HO"
+                   Dim t = CType(Field(f, "SpDt"), DataTable)
+                   Line(t, 1, "BANK1", "T2J3", "DrAmount", 67.0)
+                   Line(t, 2, "CASH", "T2J4", "CrAmount", 61.0)
+                   Dim before = Ui.Messages.Count
+                   f.CmdSave.PerformClick()
+                   Ui.Until(Function() Ui.Messages.Count > before)
+                   Assert.Equal("Debit/Credit Not tallied ! Cannot Save", Ui.LastMessage())
+                   Assert.Equal(0, Q("select le_id from ledger where le_vtyp='MJ' and le_vn=" & vn).Rows.Count)
+                   f.Close()
+               End Sub)
+    End Sub
+End Class

@@ -1,0 +1,86 @@
+Imports System.Reflection
+Imports allaNia
+
+''' <summary>Small steps the voucher, book and statement tests share: a private handler of a form,
+''' a grid cell typed and committed the way the KtFlex grid commits it, and a query through the
+''' program's own client.</summary>
+Friend Module T2
+    Private Const Flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance
+
+    ''' <summary>Calls a form's (private) method or handler by name.</summary>
+    Function Call_(target As Object, name As String, ParamArray args() As Object) As Object
+        Dim m = target.GetType().GetMethods(Flags).First(Function(x) x.Name = name AndAlso x.GetParameters().Length = args.Length)
+        Return m.Invoke(target, args)
+    End Function
+
+    ''' <summary>A form's private field.</summary>
+    Function Field(target As Object, name As String) As Object
+        Return target.GetType().GetField(name, Flags).GetValue(target)
+    End Function
+
+    ''' <summary>Types text into cell (row, col) of a KtFlex grid and raises its KtValidate event, as
+    ''' the grid does when an edit is committed (whatever handlers the form wired then run).</summary>
+    Sub Cell(grid As AxProject1.AxKtFlex, row As Integer, col As Integer, text As String)
+        If grid.Rows <= row Then grid.Rows = row + 1
+        grid.Row = row
+        grid.Col = col
+        grid.set_TextMatrix(row, col, text)
+        Dim ev = CType(GetType(AxProject1.AxKtFlexGrid).GetField("KtValidateEvent", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(grid), EventHandler)
+        If ev IsNot Nothing Then ev.Invoke(grid, EventArgs.Empty)
+    End Sub
+
+    ''' <summary>Rows of a select run by the stand-in through the program's client.</summary>
+    Function Q(sql As String) As DataTable
+        Dim Srv As New DBService.DBService With {.Url = m_URL}
+        Return Srv.fvGetAQUERY(m_Constring, sql, "", "").Tables(0)
+    End Function
+
+    ''' <summary>The Mainform after logging in as ADMIN, every other child window closed.</summary>
+    Function Admin() As Mainform
+        Dim m = Ui.Login("ADMIN", "admin")
+        For Each c In m.MdiChildren.ToList()
+            c.Close()
+        Next
+        Return m
+    End Function
+
+    ''' <summary>Clicks a menu item and returns the child window of type T it opened.</summary>
+    Function OpenFrom(Of T As Form)(item As ToolStripMenuItem) As T
+        item.PerformClick()
+        Ui.Until(Function() Ui.Open(Of T)() IsNot Nothing)
+        Application.DoEvents()
+        Return Ui.Open(Of T)()
+    End Function
+    ''' <summary>Posts a journal voucher (type 05) through the program's ClassJVFn, as Journalvoucher's
+    ''' save writes it: lines are (code, debit, credit) triples. Returns its number.</summary>
+    Function PostJv(dt As Date, nar As String, ParamArray lines() As Object) As Double
+        Return SaveJv(0, dt, nar, lines)
+    End Function
+
+    Function SaveJv(vn As Double, dt As Date, nar As String, lines() As Object) As Double
+        Dim Srv As New DBService.DBService With {.Url = m_URL}
+        Dim Fn As New ClassJVFn
+        Dim t As New DataTable("Table")
+        For Each c In {"le_sn", "le_cod", "ac_nm", "le_rn", "le_DRamt", "le_CRamt", "le_rem"}
+            t.Columns.Add(c, GetType(String))
+        Next
+        t.Columns.Add("le_cdt", GetType(DateTime))
+        For Each c In {"le_flg", "le_pc", "pr_nm", "ac_untyp", "le_rc", "le_acid", "le_prid"}
+            t.Columns.Add(c, GetType(String))
+        Next
+        For i = 0 To lines.Length - 1 Step 3
+            Dim Ac As New ClassAcmas
+            Call New ClassAcmasFn().GetAcmas(CStr(lines(i)), Ac, Srv)
+            t.Rows.Add(i \ 3 + 1, lines(i), Ac.Acnm, "", lines(i + 1), lines(i + 2), "", dt, "", "", "", Ac.AcUntyp, "", Ac.Acid, 0)
+        Next
+        Dim w As New IO.StringWriter
+        t.WriteXml(w)
+        Dim Br As New ClassBrmas
+        Call New ClassBrmasFn().GetBrmas("HO", Br, Srv)
+        If vn = 0 Then vn = Fn.Get_Vou(Srv)
+        Dim Jv As New ClassJV With {.Brcod = "HO", .Brid = Br.Brid, .Nar = nar, .Ledt = Format(dt, "yyyy-MM-dd"), .Vouno = vn, .Det = w.ToString(),
+                                    .editdata = If(Q("select le_vn from ledger where le_vtyp='05' and le_vn=" & vn).Rows.Count > 0, 1, 0)}
+        Fn.AddJv(Jv, Jv.Det, Srv)
+        Return vn
+    End Function
+End Module

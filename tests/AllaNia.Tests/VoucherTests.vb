@@ -1,0 +1,151 @@
+Imports System.ComponentModel
+Imports allaNia
+
+''' <summary>Vouchers (Transactions menu, Tools > Disagreed Voucher): entered through the voucher
+''' screens as Mainform opens them, read back from the ledger and from the screen.</summary>
+Public Class VoucherTests
+    <Fact>
+    Public Sub A_journal_is_saved_to_the_ledger_and_reloads()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Dim f = OpenFrom(Of Journalvoucher)(m.Journal_Voucher)
+                   Call_(f, "Txtvou_GotFocus", f.Txtvou, EventArgs.Empty)
+                   Dim vn = Val(f.Txtvou.Text)
+                   Cell(f.KtFlex1, 1, 1, "BANK1")
+                   Cell(f.KtFlex1, 1, 4, "250")
+                   Cell(f.KtFlex1, 2, 1, "CASH")
+                   Cell(f.KtFlex1, 2, 5, "250")
+                   f.TxtNar.Text = "T2 JOURNAL"
+                   f.CmdSave.PerformClick()
+                   Dim led = Q("select le_cod, le_tc, le_amt from ledger where le_vtyp='05' and le_vn=" & vn & " order by le_sn")
+                   Assert.Equal(2, led.Rows.Count)
+                   Assert.Equal("BANK1", led.Rows(0)("le_cod").ToString())
+                   Assert.Equal("1", led.Rows(0)("le_tc").ToString().Trim())
+                   Assert.Equal(250.0, CDbl(led.Rows(0)("le_amt")))
+                   Assert.Equal("CASH", led.Rows(1)("le_cod").ToString())
+                   Assert.Equal("2", led.Rows(1)("le_tc").ToString().Trim())
+                   Assert.Equal(250.0, CDbl(led.Rows(1)("le_amt")))
+                   Assert.Equal("T2 JOURNAL", Q("select na_nar from nar where na_vtyp='05' and na_vn=" & vn).Rows(0)(0).ToString())
+                   f.Txtvou.Text = vn.ToString()
+                   Call_(f, "Txtvou_Validating", f.Txtvou, New CancelEventArgs())
+                   Assert.Equal("BANK1", f.KtFlex1.get_TextMatrix(1, 1))
+                   Assert.Equal("CASH", f.KtFlex1.get_TextMatrix(2, 1))
+                   Assert.Equal(250.0, Val(f.KtFlex1.get_TextMatrix(2, 5)))
+                   Assert.Equal("T2 JOURNAL", f.TxtNar.Text)
+                   f.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub A_closing_stock_entry_is_saved_as_type_Cl()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Dim f = OpenFrom(Of ClosingVoucher)(m.Closing_Stoc_Entry)
+                   Call_(f, "Txtvou_GotFocus", f.Txtvou, EventArgs.Empty)
+                   Dim vn = Val(f.Txtvou.Text)
+                   Cell(f.KtFlex1, 1, 1, "BANK1")
+                   Cell(f.KtFlex1, 1, 4, "260")
+                   Cell(f.KtFlex1, 2, 1, "CASH")
+                   Cell(f.KtFlex1, 2, 5, "260")
+                   f.TxtNar.Text = "T2 CLOSING"
+                   f.CmdSave.PerformClick()
+                   Dim led = Q("select le_cod, le_tc, le_amt from ledger where le_vtyp='Cl' and le_vn=" & vn & " order by le_sn")
+                   Assert.Equal(2, led.Rows.Count)
+                   Assert.Equal("BANK1", led.Rows(0)("le_cod").ToString())
+                   Assert.Equal("1", led.Rows(0)("le_tc").ToString().Trim())
+                   Assert.Equal(260.0, CDbl(led.Rows(0)("le_amt")))
+                   Assert.Equal("CASH", led.Rows(1)("le_cod").ToString())
+                   Assert.Equal("2", led.Rows(1)("le_tc").ToString().Trim())
+                   f.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub A_cash_receipt_posts_cash_debit_and_the_customer_credit()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Dim f = OpenFrom(Of ReceiptVoucher)(m.Receipt_Voucher)
+                   Assert.Equal("CASH", f.TxtCode.Text.Trim())
+                   Call_(f, "Txtvou_GotFocus", f.Txtvou, EventArgs.Empty)
+                   Dim vn = Val(f.Txtvou.Text)
+                   Cell(f.KtFlex1, 1, 1, "C001")
+                   Cell(f.KtFlex1, 1, 5, "700")
+                   f.TxtNar.Text = "T2 RECEIPT"
+                   f.CmdSave.PerformClick()
+                   Dim led = Q("select le_cod, le_tc, le_amt, le_acid from ledger where le_vtyp='01' and le_vn=" & vn & " order by le_tc, le_cod")
+                   Assert.Equal(2, led.Rows.Count)
+                   Assert.Equal("CASH", led.Rows(0)("le_cod").ToString())
+                   Assert.Equal("1", led.Rows(0)("le_tc").ToString().Trim())
+                   Assert.Equal(700.0, CDbl(led.Rows(0)("le_amt")))
+                   Assert.Equal("C001", led.Rows(1)("le_cod").ToString())
+                   Assert.Equal("2", led.Rows(1)("le_tc").ToString().Trim())
+                   Assert.Equal(700.0, CDbl(led.Rows(1)("le_amt")))
+                   ' The books find a line by its account id.
+                   Assert.Equal(Q("select ac_id from acmas where ac_cod='C001'").Rows(0)(0).ToString(), led.Rows(1)("le_acid").ToString())
+                   f.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub An_unbalanced_journal_is_refused()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Dim f = OpenFrom(Of Journalvoucher)(m.Journal_Voucher)
+                   Call_(f, "Txtvou_GotFocus", f.Txtvou, EventArgs.Empty)
+                   Dim vn = Val(f.Txtvou.Text)
+                   Cell(f.KtFlex1, 1, 1, "BANK1")
+                   Cell(f.KtFlex1, 1, 4, "90")
+                   Cell(f.KtFlex1, 2, 1, "CASH")
+                   Cell(f.KtFlex1, 2, 5, "80")
+                   Dim before = Ui.Messages.Count
+                   f.CmdSave.PerformClick()
+                   Ui.Until(Function() Ui.Messages.Count > before)
+                   Assert.Equal("Debit/Credit Not tallied ! Cannot Save", Ui.LastMessage())
+                   Assert.Equal(0, Q("select le_id from ledger where le_vtyp='05' and le_vn=" & vn).Rows.Count)
+                   f.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Disagreed_voucher_lists_an_unbalanced_voucher()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Dim vn = PostJv(m_Date, "T2 DISAGREED", "BANK1", "41", "0", "CASH", "0", "40")
+                   Try
+                       Dim f = OpenFrom(Of Disagreed)(m.DisagreedVoucherToolStripMenuItem)
+                       Dim t = CType(f.DgvVou.DataSource, DataTable)
+                       Dim r = t.Rows.Cast(Of DataRow)().Single(Function(x) x("Type").ToString() = "05" AndAlso Val(x("VouNo")) = vn)
+                       Assert.Equal(41.0, CDbl(r("Debit")))
+                       Assert.Equal(40.0, CDbl(r("Credit")))
+                       Assert.Equal(1.0, CDbl(r("Difference")))
+                       f.Close()
+                   Finally
+                       ' Balanced again, so that no other test meets it.
+                       SaveJv(vn, m_Date, "T2 DISAGREED", {"BANK1", "40", "0", "CASH", "0", "40"})
+                   End Try
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Cheque_clearing_writes_the_clearing_date()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Dim vn = PostJv(m_Date, "T2 CHEQUE", "BANK1", "0", "315", "CASH", "315", "0")
+                   Dim f = OpenFrom(Of ChequeReal)(m.Cheque_clearing_entry)
+                   f.TxtCode.Text = "BANK1"
+                   Call_(f, "TxtCode_Validating", f.TxtCode, New CancelEventArgs())
+                   f.CmbOpt.SelectedIndex = 1
+                   f.CmdShow.PerformClick()
+                   Dim t = CType(f.DgvChq.DataSource, DataTable)
+                   Dim r = t.Rows.Cast(Of DataRow)().SingleOrDefault(Function(x) x("VouNo").ToString() = "05 " & vn)
+                   Assert.True(r IsNot Nothing, "voucher 05 " & vn & " not listed; messages: " & String.Join(" | ", Ui.Messages))
+                   Dim cl = New Date(2027, 1, 7)
+                   r("Cleared") = True
+                   r("ClDate") = cl
+                   f.CmdSave.PerformClick()
+                   Dim led = Q("select le_cdt from ledger where le_vtyp='05' and le_vn=" & vn & " and le_cod='BANK1'")
+                   Assert.Equal(cl, CDate(led.Rows(0)(0)).Date)
+                   f.Close()
+               End Sub)
+    End Sub
+End Class
