@@ -122,4 +122,71 @@ Public Class BranchVoucherTests
                    f.Close()
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub PDC_setting_saves_the_in_and_out_accounts_of_a_bank()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Account("T2PB", "T2 PDC BANK", "BA")
+                   Account("T2PI", "T2 PDC IN", "CUA")
+                   Account("T2PO", "T2 PDC OUT", "CUL")
+                   Dim f = OpenFrom(Of PDCSetting)(m.Pdcset)
+                   f.TxtBank.Text = "T2PB"
+                   f.TxtIn.Text = "T2PI"
+                   f.TxtOut.Text = "T2PO"
+                   f.CmdSave.PerformClick()
+                   Dim p = Q("select pd_pdcincod, pd_pdcinid, pd_pdcoutcod, pd_pdcoutid from pdcset where pd_bnkcod='T2PB'")
+                   Assert.Equal(1, p.Rows.Count)
+                   Assert.Equal("T2PI", p.Rows(0)("pd_pdcincod").ToString())
+                   Assert.Equal(AcId("T2PI"), CDbl(p.Rows(0)("pd_pdcinid")))
+                   Assert.Equal("T2PO", p.Rows(0)("pd_pdcoutcod").ToString())
+                   Assert.Equal(AcId("T2PO"), CDbl(p.Rows(0)("pd_pdcoutid")))
+                   f.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PDC_setting_refuses_a_blank_in_account()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Account("T2PC", "T2 PDC BANK 2", "BA")
+                   Dim f = OpenFrom(Of PDCSetting)(m.Pdcset)
+                   f.TxtBank.Text = "T2PC"
+                   f.TxtOut.Text = "S001"
+                   Dim before = Ui.Messages.Count
+                   f.CmdSave.PerformClick()
+                   Ui.Until(Function() Ui.Messages.Count > before)
+                   Assert.Equal("PDC In A/c Blank ! Cannot Save", Ui.LastMessage())
+                   Assert.Equal(0, Q("select pd_bnkcod from pdcset where pd_bnkcod='T2PC'").Rows.Count)
+                   f.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub A_PDC_received_is_posted_as_PI()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Account("T2QI", "T2 PDC IN 2", "CUA")
+                   Dim f = OpenFrom(Of PDCIn)(m.PDCIN)
+                   f.TxtCode.Text = "T2QI"
+                   Call_(f, "TxtCode_Validating", f.TxtCode, New CancelEventArgs())
+                   Call_(f, "Txtvou_GotFocus", f.Txtvou, EventArgs.Empty)
+                   Dim vn = Val(f.Txtvou.Text)
+                   Cell(f.KtFlex1, 1, 1, "C001")
+                   Cell(f.KtFlex1, 1, 3, "CHQ77")
+                   Cell(f.KtFlex1, 1, 4, "20/01/2027")
+                   Cell(f.KtFlex1, 1, 5, "430")
+                   f.CmdSave.PerformClick()
+                   Dim led = Q("select le_cod, le_tc, le_amt, le_rn from ledger where le_vtyp='PI' and le_vn=" & vn & " order by le_tc")
+                   Assert.Equal(2, led.Rows.Count)
+                   Assert.Equal("T2QI", led.Rows(0)("le_cod").ToString())
+                   Assert.Equal("1", led.Rows(0)("le_tc").ToString().Trim())
+                   Assert.Equal(430.0, CDbl(led.Rows(0)("le_amt")))
+                   Assert.Equal("C001", led.Rows(1)("le_cod").ToString())
+                   Assert.Equal("2", led.Rows(1)("le_tc").ToString().Trim())
+                   Assert.Equal(430.0, CDbl(led.Rows(1)("le_amt")))
+                   Assert.Equal("CHQ77", led.Rows(1)("le_rn").ToString())
+                   f.Close()
+               End Sub)
+    End Sub
 End Class

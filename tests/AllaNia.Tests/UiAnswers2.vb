@@ -83,4 +83,22 @@ Friend Module T2
         Fn.AddJv(Jv, Jv.Det, Srv)
         Return vn
     End Function
+    ''' <summary>An account of the tests' own (made once through the program's ClassAcmasFn).</summary>
+    Sub Account(code As String, name As String, group As String)
+        Dim Srv As New DBService.DBService With {.Url = m_URL}
+        Dim Fn As New ClassAcmasFn
+        Dim Ac As New ClassAcmas
+        Fn.GetAcmas(code, Ac, Srv)
+        If Ac.AcExists Then Return
+        Fn.AddAcmas(New ClassAcmas With {.Accod = code, .Acnm = name, .AcGc = group, .Adad1 = "TEST"}, Srv)
+    End Sub
+    ''' <summary>A table as text, for a failing assertion's message.</summary>
+    Function Dump(t As DataTable) As String
+        If t Is Nothing Then Return "(no table)"
+        Dim lines As New List(Of String) From {String.Join(" | ", t.Columns.Cast(Of DataColumn)().Select(Function(c) c.ColumnName))}
+        For Each r As DataRow In t.Rows
+            lines.Add(String.Join(" | ", r.ItemArray.Select(Function(v) Convert.ToString(v))))
+        Next
+        Return String.Join(Environment.NewLine, lines)
+    End Function
 End Module
