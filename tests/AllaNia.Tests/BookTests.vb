@@ -226,4 +226,191 @@ Public Class BookTests
                    f.Close()
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub Agewise_outstanding_puts_a_balance_in_its_age_column()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Account("T2A1", "T2 AGE PARTY", "SD")
+                   PostJv(New Date(2026, 9, 1), "T2 AGE", "T2A1", "410", "0", "CASH", "0", "410")
+                   Dim f = OpenFrom(Of AgeOutNew)(m.AgewiseOutstandingToolStripMenuItem)
+                   f.TxtCode.Text = "T2A1"
+                   f.MskDtt.Value = New Date(2027, 3, 31)
+                   f.OptLed.Checked = True
+                   f.BtnOk.PerformClick()
+                   Dim t = Grid(f)
+                   Dim all = Dump(t)
+                   Dim rows = t.Rows.Cast(Of DataRow)().Where(Function(r) r("Code").ToString() = "T2A1").ToList()
+                   Assert.True(rows.Count > 0, all)
+                   Dim bal = CDbl(Q("select coalesce(sum(case when le_tc='1' then le_amt else -le_amt end),0) from ledger where le_cod='T2A1'").Rows(0)(0))
+                   Assert.Equal(bal, rows.Sum(Function(r) CDbl(r("Balance"))))
+                   ' Each line's balance sits in exactly one age column.
+                   For Each r In rows
+                       Assert.Equal(CDbl(r("Balance")), Enumerable.Range(1, 6).Sum(Function(i) CDbl(r("BAL" & i))))
+                   Next
+                   f.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Outstanding_payment_lists_what_is_owed_to_a_supplier()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Account("T2P2", "T2 PAY SUPPLIER", "SC")
+                   PostJv(New Date(2026, 9, 2), "T2 OUTPAY", "CASH", "330", "0", "T2P2", "0", "330")
+                   Dim f = OpenFrom(Of OutPayNew)(m.OutstandingPaymentToolStripMenuItem)
+                   f.TxtCode.Text = "T2P2"
+                   f.txtBc.Text = "HO"
+                   f.MskDtt.Value = New Date(2027, 3, 31)
+                   f.OptLed.Checked = True
+                   f.BtnOk.PerformClick()
+                   Dim t = Grid(f)
+                   Dim all = Dump(t)
+                   Dim rows = t.Rows.Cast(Of DataRow)().Where(Function(r) r("Code").ToString() = "T2P2").ToList()
+                   Assert.True(rows.Count > 0, all)
+                   Dim owed = CDbl(Q("select coalesce(sum(case when le_tc='2' then le_amt else -le_amt end),0) from ledger where le_cod='T2P2'").Rows(0)(0))
+                   Assert.Equal(owed, rows.Sum(Function(r) CDbl(r("Balance"))))
+                   Assert.Equal("02/09/2026", rows(0)("Date").ToString())
+                   f.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub An_extract_shows_an_account_s_lines_between_its_balances()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Account("T2E1", "T2 EXTRACT PARTY", "SD")
+                   Dim vn = PostJv(New Date(2026, 9, 5), "T2 EXTRACT", "T2E1", "415", "0", "CASH", "0", "415")
+                   Dim f = OpenFrom(Of Extract)(m.accextract)
+                   f.TxtCode.Text = "T2E1" : f.TxtCodet.Text = "T2E1"
+                   f.txtBc.Text = "HO"
+                   f.MskDtf.Value = New Date(2026, 4, 1)
+                   f.MskDtt.Value = New Date(2027, 3, 31)
+                   f.BtnOk.PerformClick()
+                   Dim t = Grid(f)
+                   Dim all = Dump(t)
+                   Assert.True(t.Rows.Count >= 3 AndAlso t.Rows(0)("Particulars").ToString() = "Opening Balance", all)
+                   Dim line = t.Rows.Cast(Of DataRow)().SingleOrDefault(Function(r) Convert.ToString(r("s_vtyp")) = "05" AndAlso Val(r("s_vou")) = vn)
+                   Assert.True(line IsNot Nothing, all)
+                   Assert.Equal(415.0, CDbl(line("Debit")))
+                   Assert.Equal("05/09/2026", line("Date").ToString())
+                   Dim cl = t.Rows(t.Rows.Count - 1)
+                   Assert.Equal("Closing Balance", cl("Particulars").ToString())
+                   Assert.Equal(CDbl(Q("select coalesce(sum(case when le_tc='1' then le_amt else -le_amt end),0) from ledger where le_cod='T2E1'").Rows(0)(0)), CDbl(cl("Debit")) - CDbl(cl("Credit")))
+                   f.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub The_collection_statement_lists_a_receipt_with_a_total()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Account("T2C1", "T2 COLLECTION PARTY", "SD")
+                   Dim vn = PostReceipt(New Date(2026, 10, 5), "T2C1", 265, "T2COL")
+                   Dim f = OpenFrom(Of ColSta)(m.CollectionStatementToolStripMenuItem)
+                   f.txtBc.Text = "HO"
+                   f.MskDtf.Value = New Date(2026, 10, 5)
+                   f.MskDtt.Value = New Date(2026, 10, 5)
+                   f.BtnOk.PerformClick()
+                   Dim t = Grid(f)
+                   Dim all = Dump(t)
+                   Dim line = t.Rows.Cast(Of DataRow)().SingleOrDefault(Function(r) r("VouNo").ToString() = "01 " & vn)
+                   Assert.True(line IsNot Nothing, all)
+                   Assert.Equal("T2C1", line("Code").ToString())
+                   Assert.Equal(265.0, CDbl(line("Amount")))
+                   Assert.Equal("T2COL", line("RefNo").ToString())
+                   Dim tot = t.Rows(t.Rows.Count - 1)
+                   Assert.Equal("Total", tot("Customer").ToString())
+                   Assert.Equal(t.Rows.Cast(Of DataRow)().Where(Function(r) r("s_flg").ToString() <> "*").Sum(Function(r) CDbl(r("Amount"))), CDbl(tot("Amount")))
+                   f.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Interest_is_worked_out_on_a_balance_for_its_days()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Account("T2I1", "T2 INTEREST PARTY", "SD")
+                   PostJv(New Date(2027, 1, 30), "T2 INTEREST", "T2I1", "1000", "0", "CASH", "0", "1000")
+                   Dim f = OpenFrom(Of IntcalNew)(m.InterestCalculationToolStripMenuItem)
+                   f.TxtCode.Text = "T2I1"
+                   f.txtBc.Text = "HO"
+                   f.Txtint.Text = "18"
+                   f.MskDtf.Value = New Date(2026, 4, 1)
+                   f.MskDtt.Value = New Date(2027, 3, 31)
+                   f.BtnOk.PerformClick()
+                   Dim t = Grid(f)
+                   Dim all = Dump(t)
+                   Dim lines = t.Rows.Cast(Of DataRow)().Where(Function(r) r("s_flg").ToString() <> "*").ToList()
+                   Assert.True(lines.Count > 0, all)
+                   Dim first = lines.First(Function(r) r("Date").ToString() = "30/01/2027")
+                   Assert.Equal(1000.0, CDbl(first("Debit")))
+                   ' 1000 at 18% a year for the days it stands.
+                   Assert.Equal(Math.Round(CDbl(first("Balance")) * 18 / 100 / 365 * CInt(first("Days")), 2), CDbl(first("Interest")), 2)
+                   Dim tot = t.Rows.Cast(Of DataRow)().Single(Function(r) r("Account").ToString() = "Total")
+                   Assert.Equal(lines.Sum(Function(r) CDbl(r("Interest"))), CDbl(tot("Interest")), 2)
+                   f.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Branchwise_ledger_balance_shows_each_branch_and_a_total()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Account("T2W1", "T2 BRANCH PARTY", "SD")
+                   PostJv(New Date(2026, 9, 6), "T2 BRLEDBAL", "T2W1", "520", "0", "CASH", "0", "520")
+                   Dim f = OpenFrom(Of BrLedBalance)(m.BrwiseLedBal)
+                   f.TxtCode.Text = "T2W1"
+                   f.MskDtf.Value = New Date(2026, 4, 1)
+                   f.MskDtt.Value = New Date(2027, 3, 31)
+                   f.BtnOk.PerformClick()
+                   Dim t = Grid(f)
+                   Dim all = Dump(t)
+                   Dim ho = t.Rows.Cast(Of DataRow)().SingleOrDefault(Function(r) r("Branch").ToString() = "HO")
+                   Assert.True(ho IsNot Nothing, all)
+                   Dim dr = CDbl(Q("select coalesce(sum(le_amt),0) from ledger where le_cod='T2W1' and le_tc='1' and le_bc='HO'").Rows(0)(0))
+                   Assert.Equal(dr, CDbl(ho("Debit")))
+                   Assert.Equal(CDbl(ho("Opening")) + CDbl(ho("Debit")) - CDbl(ho("Credit")), CDbl(ho("Balance")))
+                   Assert.Equal("Total", t.Rows(t.Rows.Count - 1)("Name").ToString())
+                   f.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Uncleared_cheques_list_an_issue_not_yet_cleared()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Account("T2U1", "T2 UNCLEARED BANK", "BA")
+                   Dim vn = PostJv(New Date(2026, 9, 3), "T2 UNCLEARED", "CASH", "150", "0", "T2U1", "0", "150")
+                   Dim f = OpenFrom(Of Unclearedcheques)(m.Uncleared)
+                   f.TxtCode.Text = "T2U1"
+                   f.txtBc.Text = "HO"
+                   f.MskDtt.Value = New Date(2027, 3, 31)
+                   f.BtnOk.PerformClick()
+                   Dim t = Grid(f)
+                   Dim all = Dump(t)
+                   Dim line = t.Rows.Cast(Of DataRow)().SingleOrDefault(Function(r) r("VouNo").ToString() = "05 " & vn)
+                   Assert.True(line IsNot Nothing, all)
+                   Assert.Equal("03/09/2026", line("Date").ToString())
+                   Assert.Equal(150.0, CDbl(line("Issued")))
+                   Assert.Equal(0.0, CDbl(line("Deposited")))
+                   Dim tot = t.Rows(t.Rows.Count - 1)
+                   Assert.Equal("Total", tot("Particulars").ToString())
+                   f.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub The_ledger_of_an_unknown_account_shows_nothing()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Dim f = OpenFrom(Of LedgerNew)(m.Ledger)
+                   f.TxtCode.Text = "T2NOSUCH"
+                   f.txtBc.Text = "HO"
+                   f.BtnOk.PerformClick()
+                   Assert.Null(f.GridControl1.DataSource)
+                   Assert.True(f.BtnOk.Enabled)
+                   f.Close()
+               End Sub)
+    End Sub
 End Class

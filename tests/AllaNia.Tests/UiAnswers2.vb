@@ -90,7 +90,14 @@ Friend Module T2
         Dim Ac As New ClassAcmas
         Fn.GetAcmas(code, Ac, Srv)
         If Ac.AcExists Then Return
-        Fn.AddAcmas(New ClassAcmas With {.Accod = code, .Acnm = name, .AcGc = group, .Adad1 = "TEST"}, Srv)
+        ' Kind, main group and group id as the Account Master fills them in for the seed's groups:
+        ' the group's code for a bank, cash, purchase, sales, debtors or creditors group, and the
+        ' capital or current group it stands under.
+        Dim g = Q("select gr_id, gr_und from groupmas where gr_cod='" & group & "'").Rows(0)
+        Dim up = Convert.ToString(g("gr_und")).Trim()
+        Dim kind = If({"BA", "CA", "PU", "SA", "SD", "SC"}.Contains(group), group, "")
+        Dim main = If({"CAP", "CUA", "CUL"}.Contains(group), group, If({"CAP", "CUA", "CUL"}.Contains(up), up, ""))
+        Fn.AddAcmas(New ClassAcmas With {.Accod = code, .Acnm = name, .AcGc = group, .Acgrid = CDbl(g("gr_id")), .AcUntyp = kind, .AcMainGc = main, .Adad1 = "TEST"}, Srv)
     End Sub
     ''' <summary>A table as text, for a failing assertion's message.</summary>
     Function Dump(t As DataTable) As String
@@ -100,5 +107,32 @@ Friend Module T2
             lines.Add(String.Join(" | ", r.ItemArray.Select(Function(v) Convert.ToString(v))))
         Next
         Return String.Join(Environment.NewLine, lines)
+    End Function
+    ''' <summary>Posts a cash receipt (type 01) through the program's ClassRctVouFn, as ReceiptVoucher's
+    ''' save writes it: cash debited, the party credited. Returns its number.</summary>
+    Function PostReceipt(dt As Date, party As String, amount As Double, ref As String) As Double
+        Dim Srv As New DBService.DBService With {.Url = m_URL}
+        Dim Fn As New ClassRctVouFn
+        Dim t As New DataTable("Table")
+        For Each c In {"le_sn", "le_cod", "ac_nm", "le_rn", "le_chdt", "le_amt", "le_rem"}
+            t.Columns.Add(c, GetType(String))
+        Next
+        t.Columns.Add("le_cdt", GetType(DateTime))
+        For Each c In {"le_flg", "le_pc", "pr_nm", "ac_untyp", "le_rc", "le_acid", "le_prid"}
+            t.Columns.Add(c, GetType(String))
+        Next
+        Dim Ac As New ClassAcmas, Ca As New ClassAcmas, Br As New ClassBrmas
+        Call New ClassAcmasFn().GetAcmas(party, Ac, Srv)
+        Call New ClassAcmasFn().GetAcmas("CASH", Ca, Srv)
+        Call New ClassBrmasFn().GetBrmas("HO", Br, Srv)
+        t.Rows.Add(1, party, Ac.Acnm, ref, Format(dt, "yyyy-MM-dd"), amount, "", dt, "", "", "", Ac.AcUntyp, "", Ac.Acid, 0)
+        Dim w As New IO.StringWriter
+        t.WriteXml(w)
+        Dim vn = Fn.Get_Vou(Srv)
+        Dim R As New ClassRctVou With {.Accod = "CASH", .Acid = Ca.Acid, .LeAmt = amount, .Remark = "", .editdata = 0, .LeCldt = Format(dt, "yyyy-MM-dd"), .Leflg = "",
+                                       .Brcod = "HO", .Brid = Br.Brid, .Nar = "T2 RECEIPT", .Ledt = dt, .Lern = ref, .Lechdt = Format(dt, "yyyy-MM-dd"),
+                                       .Leopc = party, .Opcid = Ac.Acid.ToString(), .Vouno = vn, .Det = w.ToString(), .Rc = ""}
+        Fn.AddRctVou(R, R.Det, Srv)
+        Return vn
     End Function
 End Module
