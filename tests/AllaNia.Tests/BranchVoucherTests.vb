@@ -189,4 +189,44 @@ Public Class BranchVoucherTests
                    f.Close()
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub PDC_realisation_posts_a_ticked_cheque_to_the_bank_as_PR()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Account("T2RB", "T2 REAL BANK", "BA")
+                   Account("T2RI", "T2 REAL PDC IN", "CUA")
+                   Account("T2RO", "T2 REAL PDC OUT", "CUL")
+                   Call New ClassPDCFn().Add_pdcset(New ClassPDC With {.Bankcod = "T2RB", .BankId = AcId("T2RB"), .Incod = "T2RI", .Inid = AcId("T2RI"), .Outcod = "T2RO", .OUtid = AcId("T2RO")}, New DBService.DBService With {.Url = m_URL})
+                   Dim chq = "T2R" & DateTime.Now.Ticks Mod 100000
+                   PostReceipt(New Date(2026, 11, 2), "C001", 515, chq, "T2RI")
+                   Dim f = OpenFrom(Of PDCReal)(m.PDCRealisationToolStripMenuItem)
+                   f.TxtBank.Text = "T2RB"
+                   Call_(f, "TxtBank_Validating", f.TxtBank, New CancelEventArgs())
+                   f.TxtBc.Text = "HO"
+                   Call_(f, "TxtBc_Validating", f.TxtBc, New CancelEventArgs())
+                   f.MskDtf.Value = New Date(2026, 4, 1)
+                   f.MskDtt.Value = New Date(2027, 3, 31)
+                   f.BtnOk.PerformClick()
+                   Dim t = CType(f.DgvPdc.DataSource, DataTable)
+                   Dim r = t.Rows.Cast(Of DataRow)().SingleOrDefault(Function(x) x("LE_RN").ToString() = chq)
+                   Assert.True(r IsNot Nothing, Dump(t))
+                   Dim id = CDbl(r("LE_ID"))
+                   r("Sel") = True
+                   f.dtpdt.Value = New Date(2026, 11, 9)
+                   Dim before = CInt(Q("select count(*) from ledger where le_vtyp='PR'").Rows(0)(0))
+                   f.CmdSave.PerformClick()
+                   Dim pr = Q("select le_cod, le_tc, le_amt, le_dt from ledger where le_vtyp='PR' and le_vn=(select max(le_vn) from ledger where le_vtyp='PR') order by le_tc")
+                   Assert.True(CInt(Q("select count(*) from ledger where le_vtyp='PR'").Rows(0)(0)) > before, "no PR line; messages: " & String.Join(" | ", Ui.Messages))
+                   Assert.Equal("T2RB", pr.Rows(0)("le_cod").ToString())
+                   Assert.Equal("1", pr.Rows(0)("le_tc").ToString().Trim())
+                   Assert.Equal(515.0, CDbl(pr.Rows(0)("le_amt")))
+                   Assert.Equal(New Date(2026, 11, 9), CDate(pr.Rows(0)("le_dt")).Date)
+                   Assert.Equal("T2RI", pr.Rows(1)("le_cod").ToString())
+                   Assert.Equal("2", pr.Rows(1)("le_tc").ToString().Trim())
+                   ' A realised cheque leaves the list.
+                   Assert.DoesNotContain(CType(f.DgvPdc.DataSource, DataTable).Rows.Cast(Of DataRow)(), Function(x) CDbl(x("LE_ID")) = id)
+                   f.Close()
+               End Sub)
+    End Sub
 End Class

@@ -109,8 +109,9 @@ Friend Module T2
         Return String.Join(Environment.NewLine, lines)
     End Function
     ''' <summary>Posts a cash receipt (type 01) through the program's ClassRctVouFn, as ReceiptVoucher's
-    ''' save writes it: cash debited, the party credited. Returns its number.</summary>
-    Function PostReceipt(dt As Date, party As String, amount As Double, ref As String) As Double
+    ''' save writes it: cash debited, the party credited. With pdcIn, a post-dated cheque received
+    ''' (type PI) as PDCIn's save writes it, that account debited. Returns its number.</summary>
+    Function PostReceipt(dt As Date, party As String, amount As Double, ref As String, Optional pdcIn As String = Nothing) As Double
         Dim Srv As New DBService.DBService With {.Url = m_URL}
         Dim Fn As New ClassRctVouFn
         Dim t As New DataTable("Table")
@@ -123,16 +124,16 @@ Friend Module T2
         Next
         Dim Ac As New ClassAcmas, Ca As New ClassAcmas, Br As New ClassBrmas
         Call New ClassAcmasFn().GetAcmas(party, Ac, Srv)
-        Call New ClassAcmasFn().GetAcmas("CASH", Ca, Srv)
+        Call New ClassAcmasFn().GetAcmas(If(pdcIn, "CASH"), Ca, Srv)
         Call New ClassBrmasFn().GetBrmas("HO", Br, Srv)
         t.Rows.Add(1, party, Ac.Acnm, ref, Format(dt, "yyyy-MM-dd"), amount, "", dt, "", "", "", Ac.AcUntyp, "", Ac.Acid, 0)
         Dim w As New IO.StringWriter
         t.WriteXml(w)
-        Dim vn = Fn.Get_Vou(Srv)
-        Dim R As New ClassRctVou With {.Accod = "CASH", .Acid = Ca.Acid, .LeAmt = amount, .Remark = "", .editdata = 0, .LeCldt = Format(dt, "yyyy-MM-dd"), .Leflg = "",
+        Dim vn = If(pdcIn Is Nothing, Fn.Get_Vou(Srv), Fn.Get_PDCVou("PI", Srv))
+        Dim R As New ClassRctVou With {.Accod = If(pdcIn, "CASH"), .Acid = Ca.Acid, .LeAmt = amount, .Remark = "", .editdata = 0, .LeCldt = Format(dt, "yyyy-MM-dd"), .Leflg = "",
                                        .Brcod = "HO", .Brid = Br.Brid, .Nar = "T2 RECEIPT", .Ledt = dt, .Lern = ref, .Lechdt = Format(dt, "yyyy-MM-dd"),
                                        .Leopc = party, .Opcid = Ac.Acid.ToString(), .Vouno = vn, .Det = w.ToString(), .Rc = ""}
-        Fn.AddRctVou(R, R.Det, Srv)
+        If pdcIn Is Nothing Then Fn.AddRctVou(R, R.Det, Srv) Else Fn.AddPDCINVou(R, R.Det, Srv)
         Return vn
     End Function
 End Module
