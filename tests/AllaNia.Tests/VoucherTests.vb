@@ -148,4 +148,52 @@ Public Class VoucherTests
                    f.Close()
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub The_ledger_s_drill_down_opens_a_re_voucher_loaded()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Account("T2V1", "T2 DRILL PARTY", "SD")
+                   Dim Srv As New DBService.DBService With {.Url = m_URL}
+                   Dim vn = CDbl(Q("select coalesce(max(le_vn),0)+1 from ledger where le_vtyp='Re'").Rows(0)(0))
+                   Dim t As New DataTable("Table")
+                   For Each c In {"le_sn", "le_cod", "ac_nm", "le_rn", "le_chdt", "le_DRamt", "le_CRamt"}
+                       t.Columns.Add(c, GetType(String))
+                   Next
+                   t.Columns.Add("le_cdt", GetType(Date))
+                   For Each c In {"le_flg", "le_pc", "pr_nm", "ac_untyp", "le_rc", "le_acid", "le_prid", "le_rem"}
+                       t.Columns.Add(c, GetType(String))
+                   Next
+                   Dim v1 As New ClassAcmas, v2 As New ClassAcmas, br As New ClassBrmas
+                   Call New ClassAcmasFn().GetAcmas("T2V1", v1, Srv)
+                   Call New ClassAcmasFn().GetAcmas("CASH", v2, Srv)
+                   Call New ClassBrmasFn().GetBrmas("HO", br, Srv)
+                   t.Rows.Add(1, "T2V1", v1.Acnm, "", "", 95, 0, New Date(2026, 11, 20), "", "", "", v1.AcUntyp, "", v1.Acid, 0, "")
+                   t.Rows.Add(2, "CASH", v2.Acnm, "", "", 0, 95, New Date(2026, 11, 20), "", "", "", v2.AcUntyp, "", v2.Acid, 0, "")
+                   Dim w As New IO.StringWriter
+                   t.WriteXml(w)
+                   ' Saved as ReVoucher's save sends it.
+                   Call New ClassSVFn().AddRevou(New ClassSV With {.Brcod = "HO", .Brid = br.Brid, .Nar = "T2 DRILL", .Ledt = New Date(2026, 11, 20), .Lern = "", .Opcid = v1.Acid, .Vouno = vn, .Det = w.ToString(), .editdata = 0}, w.ToString(), Srv)
+                   Dim f = OpenFrom(Of LedgerNew)(m.Ledger)
+                   f.TxtCode.Text = "T2V1"
+                   f.txtBc.Text = "HO"
+                   f.MskDtf.Value = New Date(2026, 4, 1)
+                   f.MskDtt.Value = New Date(2027, 3, 31)
+                   f.BtnOk.PerformClick()
+                   Dim h = Enumerable.Range(0, f.GridView1.DataRowCount).First(Function(i) Convert.ToString(f.GridView1.GetRowCellValue(i, "s_vtyp")) = "Re" AndAlso Val(f.GridView1.GetRowCellValue(i, "s_vou")) = vn)
+                   f.GridView1.FocusedRowHandle = h
+                   Call_(f, "GridView1_KeyDown", f.GridView1, New KeyEventArgs(Keys.Enter))
+                   Ui.Until(Function() Ui.Open(Of ReVoucher)() IsNot Nothing AndAlso Ui.Open(Of ReVoucher)().Visible)
+                   Dim rv = Ui.Open(Of ReVoucher)()
+                   Try
+                       Ui.Until(Function() rv.KtFlex1.get_TextMatrix(1, 1) = "T2V1", 10)
+                   Catch ex As TimeoutException
+                       Throw New Exception("ReVoucher opened without voucher Re " & vn & ": number '" & rv.Txtvou.Text & "', first line '" & rv.KtFlex1.get_TextMatrix(1, 1) & "'")
+                   End Try
+                   Assert.Equal(vn, Val(rv.Txtvou.Text))
+                   Assert.Equal("CASH", rv.KtFlex1.get_TextMatrix(2, 1))
+                   rv.Close()
+                   f.Close()
+               End Sub)
+    End Sub
 End Class
