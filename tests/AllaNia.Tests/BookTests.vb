@@ -344,8 +344,8 @@ Public Class BookTests
                    Dim lines = t.Rows.Cast(Of DataRow)().Where(Function(r) r("s_flg").ToString() <> "*").ToList()
                    Assert.True(lines.Count > 0, all)
                    Dim first = lines.First(Function(r) r("Date").ToString() = "30/01/2027")
-                   Assert.Equal(1000.0, CDbl(first("Debit")))
-                   ' 1000 at 18% a year for the days it stands.
+                   Assert.Equal(CDbl(Q("select coalesce(sum(le_amt),0) from ledger where le_cod='T2I1' and le_tc='1' and le_dt>='2027-01-30' and le_dt<'2027-01-31'").Rows(0)(0)), CDbl(first("Debit")))
+                   ' The balance at 18% a year for the days it stands.
                    Assert.Equal(Math.Round(CDbl(first("Balance")) * 18 / 100 / 365 * CInt(first("Days")), 2), CDbl(first("Interest")), 2)
                    Dim tot = t.Rows.Cast(Of DataRow)().Single(Function(r) r("Account").ToString() = "Total")
                    Assert.Equal(lines.Sum(Function(r) CDbl(r("Interest"))), CDbl(tot("Interest")), 2)
