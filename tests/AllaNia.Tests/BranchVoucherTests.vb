@@ -1,0 +1,232 @@
+Imports System.ComponentModel
+Imports allaNia
+
+''' <summary>Branch-wise vouchers (Transactions > Branchwise …): grid rows entered into the
+''' screen's table, saved with CmdSave, read back from the ledger and by reloading the number.</summary>
+Public Class BranchVoucherTests
+    Private Shared Function AcId(code As String) As Double
+        Return CDbl(Q("select ac_id from acmas where ac_cod='" & code & "'").Rows(0)(0))
+    End Function
+
+    Private Shared Function BrId() As Double
+        Return CDbl(Q("select br_id from brmas where br_cod='HO'").Rows(0)(0))
+    End Function
+
+    <Fact>
+    Public Sub A_branchwise_receipt_debits_cash_with_the_total_and_credits_each_line()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Dim f = OpenFrom(Of BRRctvouXgrid)(m.branchwisereceiptvoucher)
+                   f.TxtCode.Text = "CASH"
+                   Call_(f, "TxtCode_Validating", f.TxtCode, New CancelEventArgs())
+                   Call_(f, "Txtvou_GotFocus", f.Txtvou, EventArgs.Empty)
+                   Dim vn = Val(f.Txtvou.Text)
+                   f.TxtBc.Text = "HO"
+                   Dim t = CType(Field(f, "SpDt"), DataTable)
+                   Dim r1 = t.NewRow() : r1("Sn") = 1 : r1("AcCode") = "C001" : r1("Branch") = "HO" : r1("RefNo") = "T2R1" : r1("CrAmount") = 120 : r1("Acid") = AcId("C001") : r1("Brid") = BrId() : t.Rows.Add(r1)
+                   Dim r2 = t.NewRow() : r2("Sn") = 2 : r2("AcCode") = "S001" : r2("Branch") = "HO" : r2("RefNo") = "T2R2" : r2("CrAmount") = 80 : r2("Acid") = AcId("S001") : r2("Brid") = BrId() : t.Rows.Add(r2)
+                   f.CmdSave.PerformClick()
+                   Dim led = Q("select le_sn, le_cod, le_tc, le_amt from ledger where le_vtyp='M1' and le_vn=" & vn & " order by le_sn")
+                   Assert.Equal(3, led.Rows.Count)
+                   Assert.Equal("CASH", led.Rows(0)("le_cod").ToString())
+                   Assert.Equal("1", led.Rows(0)("le_tc").ToString().Trim())
+                   Assert.Equal(200.0, CDbl(led.Rows(0)("le_amt")))
+                   Assert.Equal("C001", led.Rows(1)("le_cod").ToString())
+                   Assert.Equal("2", led.Rows(1)("le_tc").ToString().Trim())
+                   Assert.Equal(120.0, CDbl(led.Rows(1)("le_amt")))
+                   Assert.Equal("S001", led.Rows(2)("le_cod").ToString())
+                   Assert.Equal(80.0, CDbl(led.Rows(2)("le_amt")))
+                   f.Txtvou.Text = vn.ToString()
+                   Call_(f, "Txtvou_Validating", f.Txtvou, New CancelEventArgs())
+                   Dim back = CType(Field(f, "SpDt"), DataTable)
+                   Assert.Equal(2, back.Rows.Count)
+                   Assert.Equal("C001", back.Rows(0)("AcCode").ToString())
+                   Assert.Equal(80.0, CDbl(back.Rows(1)("CrAmount")))
+                   f.Close()
+               End Sub)
+    End Sub
+
+    ''' <summary>A grid line as the screen's table holds it.</summary>
+    Private Shared Sub Line(t As DataTable, sn As Integer, code As String, ref As String, ParamArray amounts() As Object)
+        Dim r = t.NewRow()
+        r("Sn") = sn : r("AcCode") = code : r("Branch") = "HO" : r("RefNo") = ref : r("Acid") = AcId(code) : r("Brid") = BrId()
+        For i = 0 To amounts.Length - 1 Step 2
+            r(CStr(amounts(i))) = amounts(i + 1)
+        Next
+        t.Rows.Add(r)
+    End Sub
+
+    <Fact>
+    Public Sub A_branchwise_payment_credits_the_bank_and_debits_each_line()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Dim f = OpenFrom(Of BRPayvouXgrid)(m.BranchwisePaymentvoucher)
+                   f.TxtCode.Text = "BANK1"
+                   Call_(f, "TxtCode_Validating", f.TxtCode, New CancelEventArgs())
+                   Call_(f, "Txtvou_GotFocus", f.Txtvou, EventArgs.Empty)
+                   Dim vn = Val(f.Txtvou.Text)
+                   f.TxtBc.Text = "HO"
+                   Line(CType(Field(f, "SpDt"), DataTable), 1, "S001", "T2P1", "DrAmount", 145.0)
+                   f.CmdSave.PerformClick()
+                   Dim led = Q("select le_cod, le_tc, le_amt from ledger where le_vtyp='M3' and le_vn=" & vn & " order by le_sn")
+                   Assert.Equal(2, led.Rows.Count)
+                   Assert.Equal("BANK1", led.Rows(0)("le_cod").ToString())
+                   Assert.Equal("2", led.Rows(0)("le_tc").ToString().Trim())
+                   Assert.Equal(145.0, CDbl(led.Rows(0)("le_amt")))
+                   Assert.Equal("S001", led.Rows(1)("le_cod").ToString())
+                   Assert.Equal("1", led.Rows(1)("le_tc").ToString().Trim())
+                   Assert.Equal(145.0, CDbl(led.Rows(1)("le_amt")))
+                   f.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub A_branchwise_journal_is_saved_as_MJ()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Dim f = OpenFrom(Of BrJVXgrid)(m.BranchwiseJournalVoucher)
+                   Call_(f, "Txtvou_GotFocus", f.Txtvou, EventArgs.Empty)
+                   Dim vn = Val(f.Txtvou.Text)
+                   f.TxtBc.Text = "HO"
+                   Dim t = CType(Field(f, "SpDt"), DataTable)
+                   Line(t, 1, "BANK1", "T2J1", "DrAmount", 66.0)
+                   Line(t, 2, "CASH", "T2J2", "CrAmount", 66.0)
+                   f.CmdSave.PerformClick()
+                   Dim led = Q("select le_cod, le_tc, le_amt from ledger where le_vtyp='MJ' and le_vn=" & vn & " order by le_sn")
+                   Assert.Equal(2, led.Rows.Count)
+                   Assert.Equal("BANK1", led.Rows(0)("le_cod").ToString())
+                   Assert.Equal("1", led.Rows(0)("le_tc").ToString().Trim())
+                   Assert.Equal(66.0, CDbl(led.Rows(0)("le_amt")))
+                   Assert.Equal("CASH", led.Rows(1)("le_cod").ToString())
+                   Assert.Equal("2", led.Rows(1)("le_tc").ToString().Trim())
+                   f.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub An_unbalanced_branchwise_journal_is_refused()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Dim f = OpenFrom(Of BrJVXgrid)(m.BranchwiseJournalVoucher)
+                   Call_(f, "Txtvou_GotFocus", f.Txtvou, EventArgs.Empty)
+                   Dim vn = Val(f.Txtvou.Text)
+                   f.TxtBc.Text = "HO"
+                   Dim t = CType(Field(f, "SpDt"), DataTable)
+                   Line(t, 1, "BANK1", "T2J3", "DrAmount", 67.0)
+                   Line(t, 2, "CASH", "T2J4", "CrAmount", 61.0)
+                   Dim before = Ui.Messages.Count
+                   f.CmdSave.PerformClick()
+                   Ui.Until(Function() Ui.Messages.Count > before)
+                   Assert.Equal("Debit/Credit Not tallied ! Cannot Save", Ui.LastMessage())
+                   Assert.Equal(0, Q("select le_id from ledger where le_vtyp='MJ' and le_vn=" & vn).Rows.Count)
+                   f.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PDC_setting_saves_the_in_and_out_accounts_of_a_bank()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Account("T2PB", "T2 PDC BANK", "BA")
+                   Account("T2PI", "T2 PDC IN", "CUA")
+                   Account("T2PO", "T2 PDC OUT", "CUL")
+                   Dim f = OpenFrom(Of PDCSetting)(m.Pdcset)
+                   f.TxtBank.Text = "T2PB"
+                   f.TxtIn.Text = "T2PI"
+                   f.TxtOut.Text = "T2PO"
+                   f.CmdSave.PerformClick()
+                   Dim p = Q("select pd_pdcincod, pd_pdcinid, pd_pdcoutcod, pd_pdcoutid from pdcset where pd_bnkcod='T2PB'")
+                   Assert.Equal(1, p.Rows.Count)
+                   Assert.Equal("T2PI", p.Rows(0)("pd_pdcincod").ToString())
+                   Assert.Equal(AcId("T2PI"), CDbl(p.Rows(0)("pd_pdcinid")))
+                   Assert.Equal("T2PO", p.Rows(0)("pd_pdcoutcod").ToString())
+                   Assert.Equal(AcId("T2PO"), CDbl(p.Rows(0)("pd_pdcoutid")))
+                   f.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PDC_setting_refuses_a_blank_in_account()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Account("T2PC", "T2 PDC BANK 2", "BA")
+                   Dim f = OpenFrom(Of PDCSetting)(m.Pdcset)
+                   f.TxtBank.Text = "T2PC"
+                   f.TxtOut.Text = "S001"
+                   Dim before = Ui.Messages.Count
+                   f.CmdSave.PerformClick()
+                   Ui.Until(Function() Ui.Messages.Count > before)
+                   Assert.Equal("PDC In A/c Blank ! Cannot Save", Ui.LastMessage())
+                   Assert.Equal(0, Q("select pd_bnkcod from pdcset where pd_bnkcod='T2PC'").Rows.Count)
+                   f.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub A_PDC_received_is_posted_as_PI()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Account("T2QI", "T2 PDC IN 2", "CUA")
+                   Dim f = OpenFrom(Of PDCIn)(m.PDCIN)
+                   f.TxtCode.Text = "T2QI"
+                   Call_(f, "TxtCode_Validating", f.TxtCode, New CancelEventArgs())
+                   Call_(f, "Txtvou_GotFocus", f.Txtvou, EventArgs.Empty)
+                   Dim vn = Val(f.Txtvou.Text)
+                   Cell(f.KtFlex1, 1, 1, "C001")
+                   Cell(f.KtFlex1, 1, 3, "CHQ77")
+                   Cell(f.KtFlex1, 1, 4, "20/01/2027")
+                   Cell(f.KtFlex1, 1, 5, "430")
+                   f.CmdSave.PerformClick()
+                   Dim led = Q("select le_cod, le_tc, le_amt, le_rn from ledger where le_vtyp='PI' and le_vn=" & vn & " order by le_tc")
+                   Assert.Equal(2, led.Rows.Count)
+                   Assert.Equal("T2QI", led.Rows(0)("le_cod").ToString())
+                   Assert.Equal("1", led.Rows(0)("le_tc").ToString().Trim())
+                   Assert.Equal(430.0, CDbl(led.Rows(0)("le_amt")))
+                   Assert.Equal("C001", led.Rows(1)("le_cod").ToString())
+                   Assert.Equal("2", led.Rows(1)("le_tc").ToString().Trim())
+                   Assert.Equal(430.0, CDbl(led.Rows(1)("le_amt")))
+                   Assert.Equal("CHQ77", led.Rows(1)("le_rn").ToString())
+                   f.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PDC_realisation_posts_a_ticked_cheque_to_the_bank_as_PR()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Account("T2RB", "T2 REAL BANK", "BA")
+                   Account("T2RI", "T2 REAL PDC IN", "CUA")
+                   Account("T2RO", "T2 REAL PDC OUT", "CUL")
+                   Call New ClassPDCFn().Add_pdcset(New ClassPDC With {.Bankcod = "T2RB", .BankId = AcId("T2RB"), .Incod = "T2RI", .Inid = AcId("T2RI"), .Outcod = "T2RO", .OUtid = AcId("T2RO")}, New DBService.DBService With {.Url = m_URL})
+                   Dim chq = "T2R" & DateTime.Now.Ticks Mod 100000
+                   PostReceipt(New Date(2026, 11, 2), "C001", 515, chq, "T2RI")
+                   Dim f = OpenFrom(Of PDCReal)(m.PDCRealisationToolStripMenuItem)
+                   f.TxtBank.Text = "T2RB"
+                   Call_(f, "TxtBank_Validating", f.TxtBank, New CancelEventArgs())
+                   f.TxtBc.Text = "HO"
+                   Call_(f, "TxtBc_Validating", f.TxtBc, New CancelEventArgs())
+                   f.MskDtf.Value = New Date(2026, 4, 1)
+                   f.MskDtt.Value = New Date(2027, 3, 31)
+                   f.BtnOk.PerformClick()
+                   Dim t = CType(f.DgvPdc.DataSource, DataTable)
+                   Dim r = t.Rows.Cast(Of DataRow)().SingleOrDefault(Function(x) x("LE_RN").ToString() = chq)
+                   Assert.True(r IsNot Nothing, Dump(t))
+                   Dim id = CDbl(r("LE_ID"))
+                   r("Sel") = True
+                   f.dtpdt.Value = New Date(2026, 11, 9)
+                   Dim before = CInt(Q("select count(*) from ledger where le_vtyp='PR'").Rows(0)(0))
+                   f.CmdSave.PerformClick()
+                   Dim pr = Q("select le_cod, le_tc, le_amt, le_dt from ledger where le_vtyp='PR' and le_vn=(select max(le_vn) from ledger where le_vtyp='PR') order by le_tc")
+                   Assert.True(CInt(Q("select count(*) from ledger where le_vtyp='PR'").Rows(0)(0)) > before, "no PR line; messages: " & String.Join(" | ", Ui.Messages))
+                   Assert.Equal("T2RB", pr.Rows(0)("le_cod").ToString())
+                   Assert.Equal("1", pr.Rows(0)("le_tc").ToString().Trim())
+                   Assert.Equal(515.0, CDbl(pr.Rows(0)("le_amt")))
+                   Assert.Equal(New Date(2026, 11, 9), CDate(pr.Rows(0)("le_dt")).Date)
+                   Assert.Equal("T2RI", pr.Rows(1)("le_cod").ToString())
+                   Assert.Equal("2", pr.Rows(1)("le_tc").ToString().Trim())
+                   ' A realised cheque leaves the list.
+                   Assert.DoesNotContain(CType(f.DgvPdc.DataSource, DataTable).Rows.Cast(Of DataRow)(), Function(x) CDbl(x("LE_ID")) = id)
+                   f.Close()
+               End Sub)
+    End Sub
+End Class
