@@ -525,5 +525,17 @@ Partial Public Class MainFormOLD
         M.Show()
     End Sub
 
+    Private Sub BillCancelToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BillCancelToolStripMenuItem.Click
+        Dim M As New Billcancel
+        M.MdiParent = Me
+        M.Show()
+    End Sub
+
+    Private Sub BillCopyToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BillCopyToolStripMenuItem.Click
+        Dim M As New Billcopy
+        M.MdiParent = Me
+        M.Show()
+    End Sub
+
 End Class
 End Namespace

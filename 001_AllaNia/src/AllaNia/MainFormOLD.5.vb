@@ -363,5 +363,11 @@ Partial Public Class MainFormOLD
         n.Show()
     End Sub
 
+    Private Sub Comboledger_Click(sender As Object, e As EventArgs) Handles Comboledger.Click
+        Dim n As New ComboLedger()
+        n.MdiParent = Me
+        n.Show()
+    End Sub
+
 End Class
 End Namespace

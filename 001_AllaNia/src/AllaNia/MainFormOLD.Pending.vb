@@ -141,20 +141,6 @@ Partial Public Class MainFormOLD
         M.Show()
     End Sub
 
-    ' from MainFormOLD.4.vb: Billcancel
-    Private Sub BillCancelToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BillCancelToolStripMenuItem.Click
-        Dim M As New Billcancel
-        M.MdiParent = Me
-        M.Show()
-    End Sub
-
-    ' from MainFormOLD.4.vb: Billcopy
-    Private Sub BillCopyToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BillCopyToolStripMenuItem.Click
-        Dim M As New Billcopy
-        M.MdiParent = Me
-        M.Show()
-    End Sub
-
     ' from MainFormOLD.4.vb: Salesmanwise
     Private Sub SalesSummaryToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalesSummaryToolStripMenuItem.Click
         Dim M As New Salesmanwise
@@ -230,13 +216,6 @@ Partial Public Class MainFormOLD
         Dim new_gp_cus_frm As New GPCUS()
         new_gp_cus_frm.MdiParent = Me
         new_gp_cus_frm.Show()
-    End Sub
-
-    ' from MainFormOLD.5.vb: ComboLedger
-    Private Sub Comboledger_Click(sender As Object, e As EventArgs) Handles Comboledger.Click
-        Dim n As New ComboLedger()
-        n.MdiParent = Me
-        n.Show()
     End Sub
 
     ' from MainFormOLD.5.vb: QuoteStatus

@@ -901,5 +901,23 @@ Partial Public Class Mainform
         form.Show()
     End Sub
 
+    Private Sub BillCopyToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BillCopyToolStripMenuItem.Click
+        Dim form As New Billcopy
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    Private Sub BillCancelToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BillCancelToolStripMenuItem.Click
+        Dim form As New Billcancel
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    Private Sub ComboLedgerToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboLedgerToolStripMenuItem.Click
+        Dim form As New ComboLedger
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
 End Class
 End Namespace

@@ -630,5 +630,11 @@ Partial Public Class Mainform
         JI.Show()
     End Sub
 
+    Private Sub StockMovementToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StockMovementToolStripMenuItem.Click
+        Dim x As New StockMovement
+        x.MdiParent = Me
+        x.Show()
+    End Sub
+
 End Class
 End Namespace

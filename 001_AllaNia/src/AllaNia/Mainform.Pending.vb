@@ -76,20 +76,6 @@ Partial Public Class Mainform
 
     End Sub
 
-    ' from Mainform.4.vb: Billcopy
-    Private Sub BillCopyToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BillCopyToolStripMenuItem.Click
-        Dim form As New Billcopy
-        form.MdiParent = Me
-        form.Show()
-    End Sub
-
-    ' from Mainform.4.vb: Billcancel
-    Private Sub BillCancelToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BillCancelToolStripMenuItem.Click
-        Dim form As New Billcancel
-        form.MdiParent = Me
-        form.Show()
-    End Sub
-
     ' from Mainform.4.vb: Tfrcopy
     Private Sub TransferCopyToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TransferCopyToolStripMenuItem.Click
         Dim form As New Tfrcopy
@@ -250,13 +236,6 @@ Partial Public Class Mainform
         form.Show()
     End Sub
 
-    ' from Mainform.4.vb: ComboLedger
-    Private Sub ComboLedgerToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboLedgerToolStripMenuItem.Click
-        Dim form As New ComboLedger
-        form.MdiParent = Me
-        form.Show()
-    End Sub
-
     ' from Mainform.4.vb: UPDStocklist
     Private Sub UpdatedPDTStockReportToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UpdatedPDTStockReportToolStripMenuItem.Click
         Dim form As New UPDStocklist
@@ -336,13 +315,6 @@ Partial Public Class Mainform
         Dim frm As New Tracking
         frm.MdiParent = Me
         frm.Show()
-    End Sub
-
-    ' from Mainform.5.vb: StockMovement
-    Private Sub StockMovementToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles StockMovementToolStripMenuItem.Click
-        Dim x As New StockMovement
-        x.MdiParent = Me
-        x.Show()
     End Sub
 
     ' from Mainform.5.vb: UnUpdReg
