@@ -575,5 +575,38 @@ Partial Public Class DBService
         End Try
     End Function
 #End Region
+
+    ''' <summary>
+    ''' The lines of bank account Cod between the dates in branch Brcod for reconciliation, each
+    ''' with its id and clearing date: with Opt 0 only those not cleared as on dtt, else all.
+    ''' </summary>
+    Public Function fvGetBrsentry(ByVal sCons As String, ByVal dtf As String, ByVal dtt As String, ByVal Brcod As String, ByVal Cod As String, ByVal Opt As Integer, ByVal Wusr As String, ByVal Wpwd As String) As DataSet
+        Return GetDataSet(sCons, "select le_id, le_dt, le_vtyp, le_vn, le_chn, le_chdt, le_rn, particulars, " &
+            "case when le_tc = '1' then le_amt else 0 end as debit, case when le_tc = '2' then le_amt else 0 end as credit, le_cdt from (" &
+            LedgerLines &
+            "where a.ac_cod = @cod and (cast(@bc as text) = '' or l.le_bc = @bc) and l.le_dt >= @f and l.le_dt < @t + interval '1 day' " &
+            "and (@opt <> 0 or l.le_cdt is null or l.le_cdt >= @t + interval '1 day')) b order by le_dt, le_vtyp, le_vn, le_id",
+            "cod", UCase(Trim(Cod)), "bc", UCase(Trim(Brcod)), "f", BookDate(dtf), "t", BookDate(dtt), "opt", Opt)
+    End Function
+
+    ''' <summary>Sets (fLG "1") or clears the clearing date DT of ledger line ID, and its cleared flag 'Y' that the pass book reads.</summary>
+    Public Function fbUPD_BRSENT(ByVal DT As String, ByVal fLG As String, ByVal ID As Double, ByVal sCons As String, ByVal Wusr As String, ByVal Wpwd As String) As Boolean
+        Return Execute(sCons, "update ledger set le_cdt = case when @flg = '1' then cast(@dt as timestamp) end, le_flg = case when @flg = '1' then 'Y' else '' end where le_id = @id",
+            "flg", Trim(fLG), "dt", If(Trim(fLG) = "1", BookDate(DT), Nothing), "id", CLng(ID)) > 0
+    End Function
+
+    ''' <summary>
+    ''' The balances of account acid (branch Brid, every branch when 0) as on ToDt: as per the books
+    ''' (bookbal), its uncleared debits and credits, and as per the bank (bankbal, the cleared lines).
+    ''' </summary>
+    Public Function GetBRSBAL(ByVal TS As String, ByVal ToDt As String, ByRef Brid As Double, ByVal acid As Double) As DataSet
+        Return GetDataSet(TS, "select coalesce(sum(le_amt * le_trn), 0) as bookbal, " &
+            "coalesce(sum(case when uncl and le_tc = '1' then le_amt end), 0) as uncleareddr, " &
+            "coalesce(sum(case when uncl and le_tc = '2' then le_amt end), 0) as unclearedcr, " &
+            "coalesce(sum(case when not uncl then le_amt * le_trn end), 0) as bankbal " &
+            "from (select le_amt, le_trn, le_tc, (le_cdt is null or le_cdt >= @t + interval '1 day') as uncl from ledger " &
+            "where le_acid = @acid and (@brid = 0 or le_brid = @brid) and le_dt < @t + interval '1 day') b",
+            "t", BookDate(ToDt), "acid", CLng(acid), "brid", CLng(Brid))
+    End Function
 End Class
 End Namespace

@@ -44,13 +44,6 @@ Friend Module T2
         Return m
     End Function
 
-    ''' <summary>Clicks a menu item and returns the child window of type T it opened.</summary>
-    Function OpenFrom(Of T As Form)(item As ToolStripMenuItem) As T
-        item.PerformClick()
-        Ui.Until(Function() Ui.Open(Of T)() IsNot Nothing)
-        Application.DoEvents()
-        Return Ui.Open(Of T)()
-    End Function
     ''' <summary>Posts a journal voucher (type 05) through the program's ClassJVFn, as Journalvoucher's
     ''' save writes it: lines are (code, debit, credit) triples. Returns its number.</summary>
     Function PostJv(dt As Date, nar As String, ParamArray lines() As Object) As Double
