@@ -107,6 +107,7 @@ Partial Public Class JOBISSUE
         Billdata.Addless = Val(TxtAdd.Text)
         ' The order date is stored as yyyy-MM-dd text.
         Billdata.Orderdate = Format(DtpOrdt.Value, "yyyy-MM-dd")
+        Billdata.BillDate = m_Date
 
         Return True
 
