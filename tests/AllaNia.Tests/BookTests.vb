@@ -152,7 +152,7 @@ Public Class BookTests
                    Assert.Equal(0.0, CDbl(line("Withdrawal")))
                    Dim cl = t.Rows(t.Rows.Count - 1)
                    Assert.Equal("Closing Balance", cl("Particulars").ToString())
-                   Assert.Equal(CDbl(Q("select coalesce(sum(le_amt),0) from ledger where le_cod='T2B1' and le_tc='1' and le_flg='1'").Rows(0)(0)), CDbl(cl("Balance")))
+                   Assert.Equal(CDbl(Q("select coalesce(sum(le_amt),0) from ledger where le_cod='T2B1' and le_tc='1' and le_flg='Y'").Rows(0)(0)), CDbl(cl("Balance")))
                    f.Close()
                End Sub)
     End Sub
