@@ -4,9 +4,9 @@ Imports allaNia
 Public Class SalesTests
     ''' <summary>A pen at 10 with 50 in stock at HO, sold to the sales account SALES.</summary>
     Private Shared Sub Seed()
+        Account("SALES", "SALES ACCOUNT", "SA")
         Dim Srv As New DBService.DBService With {.Url = m_URL}
-        For Each s In {"insert into acmas (ac_cod, ac_nm, ac_untyp) select 'SALES', 'SALES ACCOUNT', 'SA' where not exists (select 1 from acmas where ac_cod = 'SALES')",
-                       "insert into promas (pm_cod, pm_nm, pm_un, pm_srt, pm_saaccod) select 'P1', 'PEN', 1, 10, 'SALES' where not exists (select 1 from promas where pm_cod = 'P1')",
+        For Each s In {"insert into promas (pm_cod, pm_nm, pm_un, pm_srt, pm_saaccod) select 'P1', 'PEN', 1, 10, 'SALES' where not exists (select 1 from promas where pm_cod = 'P1')",
                        "insert into stomas (st_cod, st_pmid, st_brcod, st_qty, st_nrt, st_srt, st_mrp) select 'P1', pm_id, 'HO', 50, 6, 10, 12 from promas where pm_cod = 'P1' and not exists (select 1 from stomas where st_cod = 'P1')"}
             Assert.True(Srv.fbUPDAquery(m_Constring, s, "", ""), s)
         Next
@@ -46,6 +46,7 @@ Public Class SalesTests
                    Dim bills = CInt(Q("select count(*) from salhead where sh_cucod = 'C001'").Rows(0)(0))
                    Dim b = BillOfThreePens(m, "R01")
                    Assert.Equal(30.0, Val(b.LblNet.Text))
+                   b.ChkPrint.Checked = False
                    Ui.CloseModalForms = True
                    Try
                        b.BtnPrint.PerformClick()
@@ -55,6 +56,15 @@ Public Class SalesTests
                    Assert.Equal(bills + 1, CInt(Q("select count(*) from salhead where sh_cucod = 'C001'").Rows(0)(0)))
                    Assert.Equal(30.0, CDbl(Q("select sh_amt from salhead where sh_cucod = 'C001' order by sh_id desc").Rows(0)(0)))
                    Assert.Equal(stock - 3, CDbl(Q("select sum(st_qty) from stomas where st_cod = 'P1' and st_brcod = 'HO'").Rows(0)(0)))
+                   ' The saved bill is shown in the report viewer, which exports it to a PDF.
+                   Ui.Until(Function() Ui.Open(Of Rpt_Viewer)() IsNot Nothing)
+                   Dim v = Ui.Open(Of Rpt_Viewer)()
+                   Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "bill-" & Guid.NewGuid().ToString("N") & ".pdf")
+                   Ui.SaveAs = file
+                   v.CrptV.Controls.OfType(Of ToolStrip)().First().Items.Cast(Of ToolStripItem)().First(Function(i) i.Text = "Export").PerformClick()
+                   Ui.Until(Function() IO.File.Exists(file))
+                   Assert.Contains("PEN", IO.File.ReadAllText(file, Text.Encoding.ASCII))
+                   v.Close()
                    b.Close()
                End Sub)
     End Sub
