@@ -233,5 +233,125 @@ Partial Public Class DBService
             "left join promas on pm_cod = d.bi_pmcod left join acmas on ac_cod = h.bi_sucod left join brmas on br_cod = h.bi_brcod " &
             "where h.bi_brcod = @br and h.bi_vno = @vn order by d.bi_sno", "br", Trim(BRCOD), "vn", Vn)
     End Function
+
+    ''' <summary>The lines' columns of a purchase order: lpodet's column, the client's RO_ column, numeric or not.</summary>
+    Private Shared ReadOnly LpoCols()() As String = {
+        New String() {"bi_sno", "RO_SNO", "n"}, New String() {"bi_pmcod", "RO_PC", ""}, New String() {"bi_psales", "RO_PSALES", "n"},
+        New String() {"bi_stk", "RO_STK", "n"}, New String() {"bi_tra", "RO_GIT", "n"}, New String() {"bi_sqty", "RO_SQTY", "n"},
+        New String() {"bi_qty", "RO_QTY", "n"}, New String() {"bi_frq", "RO_FRQ", "n"}, New String() {"bi_rt", "RO_RT", "n"},
+        New String() {"bi_cms", "RO_CMS", "n"}, New String() {"bi_lms1", "RO_LMS1", "n"}, New String() {"bi_lms2", "RO_LMS2", "n"},
+        New String() {"bi_lms3", "RO_LMS3", "n"}, New String() {"bi_lms6", "RO_LMS6", "n"}, New String() {"bi_lms12", "RO_LMS12", "n"},
+        New String() {"bi_stostk", "RO_STOSTK", "n"}, New String() {"bi_cmnm", "RO_CMNM", ""}, New String() {"bi_cat", "RO_CATNM", ""},
+        New String() {"bi_generic", "RO_GENERIC", ""}, New String() {"bi_sunm", "RO_SUNM", ""}, New String() {"bi_lpbillno", "RO_LPBILLNO", ""},
+        New String() {"bi_lpbdt", "RO_LPBDT", ""}, New String() {"bi_lpqty", "RO_LPQTY", "n"}, New String() {"bi_lpfrq", "RO_LPFRQ", "n"},
+        New String() {"bi_lprt", "RO_LPRT", "n"}, New String() {"bi_typ", "RO_TYP", "i"}, New String() {"bi_terms", "RO_TERMS", "i"},
+        New String() {"bi_cur", "RO_CUR", ""}, New String() {"bi_currate", "RO_CURRATE", "n"}, New String() {"bi_expdt", "RO_EXPDT", ""},
+        New String() {"bi_disper", "RO_DISPER", "n"}, New String() {"bi_disamt", "RO_DISAMT", "n"}, New String() {"bi_amt", "RO_AMT", "n"},
+        New String() {"bi_rem", "RO_REM", ""}, New String() {"bi_spl", "RO_SPL", ""}, New String() {"bi_mrp", "MRP", "n"}}
+
+    ''' <summary>
+    ''' Writes a purchase order (Ts: ClassReord; Tdet: its lines, with the reference, contact and
+    ''' notes on each line) as pending or approved. Voucher 0 takes the next number. An approved
+    ''' order is kept as it is. Returns the voucher number, or 0 when nothing was written.
+    ''' </summary>
+    Private Function SaveLpo(ByVal Ts As String, ByVal Tdet As String, ByVal sc As String, ByVal Usr As String, ByVal Approve As Boolean) As Integer
+        Dim X As New XmlData(Ts)
+        Dim Vn As Integer = X.Int("Trhvn")
+        Dim Dt As Date = XmlConvert.ToDateTime(X.Text("Trhbilldt"), XmlDateTimeSerializationMode.Unspecified).Date
+        Dim Lines As List(Of XmlData) = TableRows(Tdet)
+        Dim First As XmlData = If(Lines.Count > 0, Lines(0), Nothing)
+        Using Cn As NpgsqlConnection = Connect(sc)
+            Using Tx As NpgsqlTransaction = Cn.BeginTransaction()
+                If Vn <= 0 Then Vn = CInt(Scalar(Cn, "select coalesce(max(bi_vno), 0) + 1 from lpohead"))
+                Dim Flg As Object = Scalar(Cn, "select bi_flg from lpohead where bi_vno = @vn", "vn", Vn)
+                If Flg IsNot Nothing AndAlso CStr(Flg) = "A" Then Return 0
+                Run(Cn, "delete from lpodet where bi_vno = @vn", "vn", Vn)
+                Run(Cn, "delete from lpohead where bi_vno = @vn", "vn", Vn)
+                Run(Cn, "insert into lpohead (bi_vno, bi_brcod, bi_dt, bi_sucod, bi_rem, bi_flg, bi_no, bi_ref, bi_cperson, bi_notes, bi_usr) " &
+                    "values (@vn, @br, @dt, @su, @rem, @flg, @no, @ref, @cp, @notes, @usr)",
+                    "vn", Vn, "br", X.Text("Trhbc"), "dt", Dt, "su", X.Text("Trhsucod"), "rem", X.Text("Remark"), "flg", If(Approve, "A", "N"),
+                    "no", If(Approve, CStr(Vn), Nothing), "ref", If(First Is Nothing, "", First.Text("RH_REF")),
+                    "cp", If(First Is Nothing, "", First.Text("RH_CPERSON")), "notes", If(First Is Nothing, "", First.Text("RH_NOTES")), "usr", Usr)
+                Dim Names As String = String.Join(", ", LpoCols.Select(Function(C) C(0)))
+                Dim Vals As String = String.Join(", ", LpoCols.Select(Function(C) "@" & C(0)))
+                For Each R As XmlData In Lines
+                    If R.Text("RO_PC") = "" Then Continue For
+                    Dim P As New List(Of Object) From {"vn", Vn}
+                    For Each C As String() In LpoCols
+                        P.Add(C(0))
+                        If C(2) = "n" Then
+                            P.Add(R.Num(C(1)))
+                        ElseIf C(2) = "i" Then
+                            P.Add(R.Int(C(1)))
+                        Else
+                            P.Add(R.Text(C(1)))
+                        End If
+                    Next
+                    Run(Cn, "insert into lpodet (bi_vno, " & Names & ") values (@vn, " & Vals & ")", P.ToArray())
+                Next
+                Tx.Commit()
+            End Using
+        End Using
+        Return Vn
+    End Function
+
+    ''' <summary>Saves a pending purchase order; returns its voucher number ("0" when it is approved already).</summary>
+    Public Function fbAddTLPO(ByVal Ts As String, ByVal Tdet As String, ByVal sc As String, ByVal Usr As String) As String
+        Return CStr(SaveLpo(Ts, Tdet, sc, Usr, False))
+    End Function
+
+    ''' <summary>Saves and approves a purchase order; returns its order number, by which its report is asked for.</summary>
+    Public Function fbUPDLPO(ByVal Ts As String, ByVal Tdet As String, ByVal sc As String, ByVal Usr As String) As String
+        Dim Vn As Integer = SaveLpo(Ts, Tdet, sc, Usr, True)
+        If Vn = 0 Then Return ""
+        Return CStr(Vn)
+    End Function
+
+    ''' <summary>
+    ''' The purchase order DVn of the branch: one row per line with the head (RH_ columns, as
+    ''' ClassReordFn reads them), the line (BI_) and the product's name, pack and order level.
+    ''' </summary>
+    Public Function fvGetTLPO(ByVal sc As String, ByVal DVn As String, ByVal BRCOD As String) As DataSet
+        Dim Vn As Integer
+        If Not Integer.TryParse(Trim(DVn), Vn) Then Vn = 0
+        Return GetDataSet(sc, "select h.bi_vno as rh_vn, h.bi_brcod as rh_bc, h.bi_dt as rh_dt, h.bi_sucod as rh_sucod, h.bi_no as rh_no, " &
+            "h.bi_ref as rh_ref, h.bi_cperson as rh_cperson, h.bi_notes as rh_notes, h.bi_flg as rh_flg, h.bi_rem as rh_rem, ac_nm as su_nm, " &
+            "pm_nm, pm_un, pm_stl, d.* from lpohead h join lpodet d on d.bi_vno = h.bi_vno left join promas on pm_cod = d.bi_pmcod " &
+            "left join acmas on ac_cod = h.bi_sucod where h.bi_vno = @vn and h.bi_brcod = @br order by d.bi_sno",
+            "vn", Vn, "br", Trim(BRCOD))
+    End Function
+
+    ''' <summary>The branch's pending purchase orders (BI_DT, BI_VNO, SU_NM, BI_REM).</summary>
+    Public Function fvGetTLPOPending(ByVal sc As String, ByVal BRCOD As String) As DataSet
+        Return GetDataSet(sc, "select bi_dt as ""BI_DT"", bi_vno as ""BI_VNO"", ac_nm as ""SU_NM"", bi_rem as ""BI_REM"" from lpohead " &
+            "left join acmas on ac_cod = bi_sucod where bi_brcod = @br and bi_flg <> 'A' order by bi_vno", "br", Trim(BRCOD))
+    End Function
+
+    ''' <summary>Deletes the pending purchase order VOUNO; False when there is no such pending order.</summary>
+    Public Function fBDeleteREORD(ByVal sCons As String, ByVal VOUNO As String) As Boolean
+        Dim Vn As Integer
+        If Not Integer.TryParse(Trim(VOUNO), Vn) Then Return False
+        Using Cn As NpgsqlConnection = Connect(sCons)
+            Using Tx As NpgsqlTransaction = Cn.BeginTransaction()
+                If Run(Cn, "delete from lpohead where bi_vno = @vn and bi_flg <> 'A'", "vn", Vn) = 0 Then Return False
+                Run(Cn, "delete from lpodet where bi_vno = @vn", "vn", Vn)
+                Tx.Commit()
+            End Using
+        End Using
+        Return True
+    End Function
+
+    ''' <summary>The purchase order Billno of the branch for its report: one row per line.</summary>
+    Public Function fvRptLPONEW(ByVal sConnStr As String, ByVal Billno As String, ByVal BRCOD As String) As DataSet
+        Dim Vn As Integer
+        If Not Integer.TryParse(Trim(Billno), Vn) Then Vn = 0
+        Return GetDataSet(sConnStr, "select coalesce(h.bi_no, h.bi_vno::text) as ""LPO_NO"", h.bi_dt as ""LPO_DT"", br_nm as ""BRANCH"", " &
+            "ac_nm as ""SUPPLIER"", h.bi_ref as ""REF"", h.bi_cperson as ""CPERSON"", d.bi_sno as ""SNO"", d.bi_pmcod as ""CODE"", pm_nm as ""PM_NM"", " &
+            "pm_un as ""PM_UN"", d.bi_qty as ""RO_QTY"", d.bi_frq as ""FRQ"", d.bi_rt as ""RATE"", d.bi_disamt as ""DISAMT"", d.bi_amt as ""AMOUNT"", " &
+            "d.bi_rem as ""REMARK"", h.bi_notes as ""NOTES"" from lpohead h join lpodet d on d.bi_vno = h.bi_vno " &
+            "left join promas on pm_cod = d.bi_pmcod left join acmas on ac_cod = h.bi_sucod left join brmas on br_cod = h.bi_brcod " &
+            "where (h.bi_no = @no or (h.bi_no is null and h.bi_vno = @vn)) and h.bi_brcod = @br order by d.bi_sno",
+            "no", Trim(Billno), "vn", Vn, "br", Trim(BRCOD))
+    End Function
 End Class
 End Namespace

@@ -41,13 +41,12 @@ Partial Public Class LPONEW
         DgvPend.EnableHeadersVisualStyles = False
         DgvPend.ColumnHeadersDefaultCellStyle.BackColor = Color.SteelBlue
         DgvPend.ColumnHeadersDefaultCellStyle.ForeColor = Color.White
-        ' Grid columns are looked up by name without regard to case, so "supplier" and "vouno"
-        ' match the table's "Supplier" and "VouNo".
+        ' The lookups below name the columns as the table above makes them (Mono's lookup is case-sensitive).
         With DgvPend.Columns
-            .Item("supplier").Width = 200
+            .Item("Supplier").Width = 200
             .Item("Remark").Width = 250
             .Item("VouNo").Width = 50
-            .Item("vouno").HeaderText = "Order No."
+            .Item("VouNo").HeaderText = "Order No."
         End With
         DgvPend.Focus()
     End Sub

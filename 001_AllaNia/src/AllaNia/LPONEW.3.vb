@@ -9,7 +9,7 @@ Partial Public Class LPONEW
             i = 0
             If Editing Then
                 With RctData
-                    DtpBdt.Text = .Trhbilldt
+                    DtpBdt.Value = .Trhbilldt
                     TxtRem.Text = .Remark
                     txtSupCode.Text = .Trhsucod
                     txtBranch.Text = .Trhbc

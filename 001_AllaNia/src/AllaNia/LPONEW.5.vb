@@ -300,9 +300,9 @@ Partial Public Class LPONEW
     Private Sub DgvPend_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles DgvPend.CellDoubleClick
         If DgvPend.CurrentRow Is Nothing Then Exit Sub
         ' Pending rows with no voucher number are ignored.
-        If Len(Trim(RnullS(DgvPend.Rows(DgvPend.CurrentRow.Index).Cells("vouno").Value))) = 0 Then Exit Sub
+        If Len(Trim(RnullS(DgvPend.Rows(DgvPend.CurrentRow.Index).Cells("VouNo").Value))) = 0 Then Exit Sub
         Editing = True
-        txtVouNo.Text = RnullS(DgvPend.Rows(DgvPend.CurrentRow.Index).Cells("vouno").Value)
+        txtVouNo.Text = RnullS(DgvPend.Rows(DgvPend.CurrentRow.Index).Cells("VouNo").Value)
         FraPending.Visible = False
         ' The panels are enabled before the voucher loads, so the grid can be edited straight
         ' away.
@@ -333,8 +333,8 @@ Partial Public Class LPONEW
             If MsgBox("Delete Row", MsgBoxStyle.DefaultButton2 + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
                 ' The current row is checked only after the user confirms.
                 If DgvPend.CurrentRow Is Nothing Then Exit Sub
-                If Len(Trim(RnullS(DgvPend.Rows(DgvPend.CurrentRow.Index).Cells("vouno").Value))) <> 0 Then
-                    RctdataFn.DELETEREORD(RnullS(DgvPend.Rows(DgvPend.CurrentRow.Index).Cells("vouno").Value))
+                If Len(Trim(RnullS(DgvPend.Rows(DgvPend.CurrentRow.Index).Cells("VouNo").Value))) <> 0 Then
+                    RctdataFn.DELETEREORD(RnullS(DgvPend.Rows(DgvPend.CurrentRow.Index).Cells("VouNo").Value))
                     Get_Pending()
                 End If
                 Exit Sub

@@ -74,7 +74,7 @@ Partial Public Class LPONEW
         syscFn.GET_SETTINGS(Sysc, Srv)
         With RctData
             .Remark = Trim(TxtRem.Text)
-            .Trhbilldt = CDate(DtpBdt.Text)
+            .Trhbilldt = DtpBdt.Value
             .Trhsucod = txtSupCode.Text
             .Trhbc = txtBranch.Text
             ' CDbl and CDate raise an exception on text they cannot convert, so this needs a
