@@ -332,5 +332,42 @@ Partial Public Class MainFormOLD
         new_pdc_out_reg_frm.Show()
     End Sub
 
+    Private Sub Agewise_Outstanding_Click(sender As Object, e As EventArgs) Handles Agewise_Outstanding.Click
+        Dim New_Agewise_outstanding As New AgeOutNew()
+        ' MdiParent must be assigned before Show so the form opens inside this window rather than
+        ' as a separate top-level window. Setting it throws ArgumentException unless this form has
+        ' IsMdiContainer set.
+        New_Agewise_outstanding.MdiParent = Me
+        New_Agewise_outstanding.Show()
+    End Sub
+
+    Private Sub JobToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles JobToolStripMenuItem.Click
+        Dim job As New JobStockStatement
+        job.MdiParent = Me
+        job.Show()
+    End Sub
+
+    ''' <summary>
+    ''' Branch-wise stock and the stock ledger open independently. No data is passed from the menu,
+    ''' so each form must gather its own filters.
+    ''' </summary>
+    Private Sub Brstock_Click(sender As Object, e As EventArgs) Handles Brstock.Click
+        Dim n As New BranchwiseStock()
+        n.MdiParent = Me
+        n.Show()
+    End Sub
+
+    Private Sub StkLed_Click(sender As Object, e As EventArgs) Handles StkLed.Click
+        Dim n As New StockLedger()
+        n.MdiParent = Me
+        n.Show()
+    End Sub
+
+    Private Sub Comboledger_Click(sender As Object, e As EventArgs) Handles Comboledger.Click
+        Dim n As New ComboLedger()
+        n.MdiParent = Me
+        n.Show()
+    End Sub
+
 End Class
 End Namespace
