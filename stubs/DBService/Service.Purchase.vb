@@ -353,5 +353,12 @@ Partial Public Class DBService
             "where (h.bi_no = @no or (h.bi_no is null and h.bi_vno = @vn)) and h.bi_brcod = @br order by d.bi_sno",
             "no", Trim(Billno), "vn", Vn, "br", Trim(BRCOD))
     End Function
+
+    ''' <summary>The next purchase return voucher number.</summary>
+    Public Function fDGetTpretVou(ByVal sCons As String, ByVal Wusr As String, ByVal Wpwd As String) As Double
+        Using Cn As NpgsqlConnection = Connect(sCons)
+            Return CDbl(Scalar(Cn, "select coalesce(max(rh_vn), 0) + 1 from tprethead"))
+        End Using
+    End Function
 End Class
 End Namespace

@@ -277,7 +277,7 @@ Partial Public Class PurchaseReturn
     Private Sub Scatter()
         If Editing = True Then
             With RctData
-                DtpBdt.Text = .Trhbilldt
+                DtpBdt.Value = .Trhbilldt
                 Txtdisper.Text = TransformN(RctData.Odisper, 6, 2)
                 txtSupCode.Text = .Trhsucod
                 txtBranch.Text = .Trhbc

@@ -64,7 +64,7 @@ Partial Public Class PurchaseReturn
             .TrhRemark = Trim(TxtRemark.Text)
             .Odisper = Val(Txtdisper.Text)
             .Trhtyp = 0
-            .Trhbilldt = CDate(DtpBdt.Text)
+            .Trhbilldt = DtpBdt.Value
             .Trhsucod = txtSupCode.Text
             .Trhbc = txtBranch.Text
             .Trhbillno = Txtbillno.Text
@@ -101,7 +101,7 @@ Partial Public Class PurchaseReturn
         Txtdisper.Text = ""
         Nogroup = False
         NewProd = False
-        DtpBdt.Text = CStr(Now)
+        DtpBdt.Value = Now
         txtSupCode.Text = ""
         Txtbillno.Text = ""
         lblSuplier.Text = ""
