@@ -81,9 +81,8 @@ Public Class DownloadOrder
         With Me.DgvPend.Columns
             .Item("Branch").Width = 200
             .Item("Supplier").Width = 200
-            ' Grid column names are matched without regard to case, so "id" finds the "Id" column.
-            ' The same applies to the "OrderNO", "CODE" and "VOUNO" lookups elsewhere.
-            .Item("id").Visible = False
+            ' The lookups name the columns as PendDt makes them (Mono's lookup is case-sensitive).
+            .Item("Id").Visible = False
             .Item("vouno").Visible = False
         End With
         DgvPend.Focus()
@@ -101,11 +100,11 @@ Public Class DownloadOrder
 
             DbService1.Url = m_URL
 
-            DtpBdt.Text = RctData.Trhbilldt
+            DtpBdt.Value = RctData.Trhbilldt
             txtVouNo.Text = RctData.Trhvn
             ' Scatter reads the CODE cell of DgvPend's current row, so it has to run while the
             ' opened request is still the current pending row.
-            txtSupCode.Text = Trim(RnullS(DgvPend.Rows.Item(DgvPend.CurrentRow.Index).Cells("CODE").Value))
+            txtSupCode.Text = Trim(RnullS(DgvPend.Rows.Item(DgvPend.CurrentRow.Index).Cells("Code").Value))
             BrdataFn.GetBrmas(txtSupCode.Text, Brdata, DbService1)
             ' If the code is not found, the label keeps its previous text. Brdata is reused, and
             ' the lookup below overwrites this result.
@@ -238,7 +237,7 @@ Public Class DownloadOrder
 
         With RctData
             .TrhTyp = 0
-            .Trhbilldt = DtpBdt.Text
+            .Trhbilldt = DtpBdt.Value
 
             .Trhbc = txtSupCode.Text
             .Trhsucod = txtBranch.Text
@@ -262,7 +261,7 @@ Public Class DownloadOrder
     End Function
     Private Sub ClearAll()
 
-        DtpBdt.Text = Now()
+        DtpBdt.Value = Now()
         txtSupCode.Text = ""
         txtBillNo.Text = ""
         lblSuplier.Text = ""
@@ -658,14 +657,14 @@ Public Class DownloadOrder
 
     Private Sub DgvPend_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DgvPend.CellDoubleClick
         ' Pending rows without an order number cannot be opened.
-        If Len(Trim(RnullS(DgvPend.Rows.Item(DgvPend.CurrentRow.Index).Cells("OrderNO").Value))) = 0 Then Exit Sub
+        If Len(Trim(RnullS(DgvPend.Rows.Item(DgvPend.CurrentRow.Index).Cells("OrderNo").Value))) = 0 Then Exit Sub
         FraPending.Visible = False
-        txtBillNo.Text = Trim(RnullS(DgvPend.Rows.Item(DgvPend.CurrentRow.Index).Cells("OrderNO").Value))
-        txtBranch.Text = Trim(RnullS(DgvPend.Rows.Item(DgvPend.CurrentRow.Index).Cells("CODE").Value))
+        txtBillNo.Text = Trim(RnullS(DgvPend.Rows.Item(DgvPend.CurrentRow.Index).Cells("OrderNo").Value))
+        txtBranch.Text = Trim(RnullS(DgvPend.Rows.Item(DgvPend.CurrentRow.Index).Cells("Code").Value))
         Panelmain.Enabled = True
         ' Getreord must fill both RctData and Dt before Scatter runs. Scatter takes the header
         ' from RctData and one grid line per row of Dt.
-        RctdataFn.Getreord(rnull(DgvPend.Rows.Item(DgvPend.CurrentRow.Index).Cells("VOUNO").Value), Trim(RnullS(DgvPend.Rows.Item(DgvPend.CurrentRow.Index).Cells("CODE").Value)), RctData, Dt)
+        RctdataFn.Getreord(rnull(DgvPend.Rows.Item(DgvPend.CurrentRow.Index).Cells("vouno").Value), Trim(RnullS(DgvPend.Rows.Item(DgvPend.CurrentRow.Index).Cells("Code").Value)), RctData, Dt)
         Scatter()
 
     End Sub
