@@ -1178,6 +1178,7 @@ Nxtd:
         Billdata.Offerdis = Val(lblOffer.Text)
 
         Billdata.Billtype = CmbBtyp.SelectedIndex
+        Billdata.BillDate = m_Date
         Billdata.Rc = Trim(TxtRc.Text)
         Billdata.Cuname = Cunm
 
