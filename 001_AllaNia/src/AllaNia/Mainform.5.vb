@@ -636,5 +636,11 @@ Partial Public Class Mainform
         x.Show()
     End Sub
 
+    Private Sub PendingOrderDeletionToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PendingOrderDeletionToolStripMenuItem.Click
+        Dim l As New LPODeletion
+        l.MdiParent = Me
+        l.Show()
+    End Sub
+
 End Class
 End Namespace

@@ -338,13 +338,6 @@ Partial Public Class Mainform
         p.Show()
     End Sub
 
-    ' from Mainform.5.vb: LPODeletion
-    Private Sub PendingOrderDeletionToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PendingOrderDeletionToolStripMenuItem.Click
-        Dim l As New LPODeletion
-        l.MdiParent = Me
-        l.Show()
-    End Sub
-
     ' from Mainform.5.vb: GRNCancel
     Private Sub GrnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GrnCancel.Click
         Dim GRC As New GRNCancel
