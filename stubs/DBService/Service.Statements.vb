@@ -363,10 +363,11 @@ Partial Public Class DBService
 #End Region
 
 #Region "Cash flow and fund flow"
-    ' The cash and bank accounts: those under the settings' cash and bank groups (sy_ca, sy_ba)
-    ' and their sub-groups.
+    ' The cash and bank accounts: those under the settings' bank group (sy_ba) and the group of its cash
+    ' account (sy_ca, an account code), and their sub-groups.
     Private Const CashAccounts As String = "with recursive cg as (select gr_cod from groupmas where gr_cod in " &
-        "(select sy_ca from sysc union select sy_ba from sysc) union select c.gr_cod from groupmas c join cg on c.gr_und = cg.gr_cod), " &
+        "(select sy_ca from sysc union select sy_ba from sysc union select ac_gc from acmas where ac_cod in (select sy_ca from sysc)) " &
+        "union select c.gr_cod from groupmas c join cg on c.gr_und = cg.gr_cod), " &
         "cash as (select ac_id from acmas where ac_gc in (select gr_cod from cg)) "
 
     ' The lines of the other accounts of the vouchers that moved cash or bank between the dates in

@@ -10,17 +10,18 @@ Public Class GstTests
         Assert.True(Srv.fbUPDAquery(m_Constring, s, "", ""), s)
     End Sub
 
-    ''' <summary>A bill to a registered customer (two rates) and one to a walk-in customer.</summary>
+    ''' <summary>A bill to a registered customer (two rates) and one to a walk-in customer, in November
+    ''' (other tests bill on the working date).</summary>
     Private Shared Sub Seed()
         Sql("delete from einvoice where ei_billno like 'GT%'")
         Sql("update brmas set br_gstn = '32AAAAA0000A1Z5' where br_cod = 'HO'")
         Sql("delete from saldet where sd_shid in (select sh_id from salhead where sh_no like 'GT%')")
         Sql("delete from salhead where sh_no like 'GT%'")
         Sql("update acaddress set ad_stno = '32ABCDE1234F1Z5', ad_state = '32' where ad_acid = (select ac_id from acmas where ac_cod = 'C001')")
-        Sql("insert into salhead (sh_no, sh_dt, sh_brcod, sh_cucod, sh_name, sh_typ, sh_amt, sh_disamt, sh_tax, sh_cess, sh_coi) values ('" & B1 & "', '2026-12-01', 'HO', 'C001', 'ALPHA STORES', 0, 1250, 0, 180, 0, 0)")
+        Sql("insert into salhead (sh_no, sh_dt, sh_brcod, sh_cucod, sh_name, sh_typ, sh_amt, sh_disamt, sh_tax, sh_cess, sh_coi) values ('" & B1 & "', '2026-11-01', 'HO', 'C001', 'ALPHA STORES', 0, 1250, 0, 180, 0, 0)")
         Sql("insert into saldet (sd_shid, sd_pn, sd_hsn, sd_uom, sd_qty, sd_stper, sd_amt, sd_taxamt, sd_cessamt, sd_igstamt, sd_cgstamt, sd_sgstamt) select sh_id, 'SOAP', '3401', 'NOS', 10, 18, 1000, 180, 0, 0, 90, 90 from salhead where sh_no = '" & B1 & "'")
         Sql("insert into saldet (sd_shid, sd_pn, sd_hsn, sd_uom, sd_qty, sd_stper, sd_amt, sd_taxamt, sd_cessamt, sd_igstamt, sd_cgstamt, sd_sgstamt) select sh_id, 'RICE', '1006', 'KGS', 5, 0, 250, 0, 0, 0, 0, 0 from salhead where sh_no = '" & B1 & "'")
-        Sql("insert into salhead (sh_no, sh_dt, sh_brcod, sh_cucod, sh_name, sh_typ, sh_amt, sh_disamt, sh_tax, sh_cess, sh_coi) values ('GT2', '2026-12-02', 'HO', 'CASH', 'WALK IN', 0, 210, 10, 36, 0, 0)")
+        Sql("insert into salhead (sh_no, sh_dt, sh_brcod, sh_cucod, sh_name, sh_typ, sh_amt, sh_disamt, sh_tax, sh_cess, sh_coi) values ('GT2', '2026-11-02', 'HO', 'CASH', 'WALK IN', 0, 210, 10, 36, 0, 0)")
         Sql("insert into saldet (sd_shid, sd_pn, sd_hsn, sd_uom, sd_qty, sd_stper, sd_amt, sd_taxamt, sd_cessamt, sd_igstamt, sd_cgstamt, sd_sgstamt, sd_disamt) select sh_id, 'SOAP', '3401', 'NOS', 2, 18, 210, 36, 0, 0, 18, 18, 10 from salhead where sh_no = 'GT2'")
     End Sub
 
@@ -41,8 +42,8 @@ Public Class GstTests
                    Dim m = Ui.Login("ADMIN", "admin")
                    Seed()
                    Dim f = Open(Of GSTR1B2B)(m)
-                   f.DtpFr.Value = New Date(2026, 12, 1)
-                   f.DtpTo.Value = New Date(2026, 12, 31)
+                   f.DtpFr.Value = New Date(2026, 11, 1)
+                   f.DtpTo.Value = New Date(2026, 11, 30)
                    f.BtnGenerate.PerformClick()
                    Dim g = f.RptView
                    Assert.Equal(2, Rows(g))
@@ -65,8 +66,8 @@ Public Class GstTests
                    Dim m = Ui.Login("ADMIN", "admin")
                    Seed()
                    Dim f = Open(Of GSTR1B2CS)(m)
-                   f.DtpFr.Value = New Date(2026, 12, 1)
-                   f.DtpTo.Value = New Date(2026, 12, 31)
+                   f.DtpFr.Value = New Date(2026, 11, 1)
+                   f.DtpTo.Value = New Date(2026, 11, 30)
                    f.BtnGenerate.PerformClick()
                    Dim g = f.RptView
                    Assert.Equal(1, Rows(g))
@@ -95,16 +96,16 @@ Public Class GstTests
                    Dim m = Ui.Login("ADMIN", "admin")
                    Seed()
                    Dim f = Open(Of GSTR1HSNNEW)(m)
-                   f.DtpFr.Value = New Date(2026, 12, 1)
-                   f.DtpTo.Value = New Date(2026, 12, 31)
+                   f.DtpFr.Value = New Date(2026, 11, 1)
+                   f.DtpTo.Value = New Date(2026, 11, 30)
                    f.BtnGenerate.PerformClick()
                    Dim g = f.RptView
                    Assert.Equal(2, Rows(g))
                    Assert.Equal("3401", CStr(g.Rows(1).Cells("HSN").Value))
                    Assert.Equal(12.0, CDbl(g.Rows(1).Cells("QTY").Value))
                    Assert.Equal(108.0, CDbl(g.Rows(1).Cells("CGST").Value))
-                   f.DtpFr.Value = New Date(2026, 12, 31)
-                   f.DtpTo.Value = New Date(2026, 12, 1)
+                   f.DtpFr.Value = New Date(2026, 11, 30)
+                   f.DtpTo.Value = New Date(2026, 11, 1)
                    f.BtnGenerate.PerformClick()
                    Ui.Until(Function() Ui.LastMessage() = "Date From is after Date To")
                    f.Close()
@@ -117,7 +118,7 @@ Public Class GstTests
                    Dim m = Ui.Login("ADMIN", "admin")
                    Seed()
                    Dim f = Open(Of EINVUpload)(m)
-                   f.DtpFr.Value = New Date(2026, 12, 1)
+                   f.DtpFr.Value = New Date(2026, 11, 1)
                    f.BtnGenerate.PerformClick()
                    Dim g = f.RptView
                    Assert.Equal(1, Rows(g))
