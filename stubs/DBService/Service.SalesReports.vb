@@ -99,14 +99,23 @@ Partial Public Class DBService
         Return GpLines(Scon, Dtfr, Dtto, Brcod)
     End Function
 
-    ''' <summary>Customer Wise Sales: one row per bill, by party and date (Id opens the bill's lines).</summary>
-    Public Function fvGetCussales(ByVal Scon As String, ByVal Dtfr As String, ByVal Dtto As String, ByVal Brcod As String, ByVal Wusr As String, ByVal wpwd As String) As DataSet
+    ''' <summary>One row per bill of the period, in the order OrderBy (Id opens the bill's lines).</summary>
+    Private Function SalesBillRows(ByVal Scon As String, ByVal Dtfr As String, ByVal Dtto As String, ByVal Brcod As String, ByVal OrderBy As String) As DataSet
         Return GetDataSet(SalesCon(Scon), "select h.sh_id as ""Id"", h.sh_no as ""BillNo"", to_char(h.sh_dt, 'DD/MM/YYYY') as ""Date"", " &
             "coalesce(nullif(h.sh_name, ''), h.sh_cucod) as ""Party"", coalesce(h.sh_amt, 0) as ""Amount"", coalesce(h.sh_disamt, 0) as ""Discount"", " &
             "coalesce(h.sh_tax, 0) + coalesce(h.sh_cess, 0) as ""Tax"", coalesce(h.sh_coi, 0) as ""OtherAmount"", coalesce(h.sh_offerdis, 0) as ""CashDiscount"", " &
-            SalesNet & " as ""Net"", h.sh_ordno as ""LPO"", to_char(h.sh_orddt, 'DD/MM/YYYY') as ""LpoDate"" " & SalesBills &
-            "order by 4, h.sh_dt, h.sh_id",
+            SalesNet & " as ""Net"", h.sh_ordno as ""LPO"", to_char(h.sh_orddt, 'DD/MM/YYYY') as ""LpoDate"" " & SalesBills & "order by " & OrderBy,
             "f", StmDate(Dtfr), "t", StmDate(Dtto).AddDays(1), "bc", Trim(Brcod))
+    End Function
+
+    ''' <summary>Customer Wise Sales: the bills by party and date.</summary>
+    Public Function fvGetCussales(ByVal Scon As String, ByVal Dtfr As String, ByVal Dtto As String, ByVal Brcod As String, ByVal Wusr As String, ByVal wpwd As String) As DataSet
+        Return SalesBillRows(Scon, Dtfr, Dtto, Brcod, "4, h.sh_dt, h.sh_id")
+    End Function
+
+    ''' <summary>Sales Register (SalesRegisterNew): the bills by date and bill.</summary>
+    Public Function fvGetSalesreg(ByVal Scon As String, ByVal Dtfr As String, ByVal Dtto As String, ByVal Brcod As String, ByVal Wsname As String, ByVal WsPwd As String) As DataSet
+        Return SalesBillRows(Scon, Dtfr, Dtto, Brcod, "h.sh_dt, h.sh_id")
     End Function
 
     ''' <summary>The lines of sales bill iD (Billwise Sales, Customer Wise Sales, Cancelled Bills).</summary>
