@@ -131,12 +131,12 @@ Public Class GSTR1B2CS
         rg = New DataTable
         rg.Clear()
 
-        dtrptmain.Columns.Add(New DataColumn("TYP", GetType(String)))
-        dtrptmain.Columns.Add(New DataColumn("PLACE", GetType(String)))
+        dtrptmain.Columns.Add(New DataColumn("typ", GetType(String)))
+        dtrptmain.Columns.Add(New DataColumn("place", GetType(String)))
         dtrptmain.Columns.Add(New DataColumn("RATE", GetType(String)))
-        dtrptmain.Columns.Add(New DataColumn("TXBLE", GetType(String)))
-        dtrptmain.Columns.Add(New DataColumn("CESS", GetType(String)))
-        dtrptmain.Columns.Add(New DataColumn("EGSTN", GetType(String)))
+        dtrptmain.Columns.Add(New DataColumn("txble", GetType(String)))
+        dtrptmain.Columns.Add(New DataColumn("cess", GetType(String)))
+        dtrptmain.Columns.Add(New DataColumn("egstn", GetType(String)))
         'with cess
         Totcols = 6
         Tadd = 0
@@ -179,8 +179,6 @@ Public Class GSTR1B2CS
         RptView.ColumnHeadersDefaultCellStyle.BackColor = Color.SteelBlue
         RptView.ColumnHeadersDefaultCellStyle.ForeColor = Color.White
 
-        ' DataGridView column lookup by name ignores case, so "place" finds the column added as
-        ' "PLACE".
         RptView.Columns("place").Width = 110
         RptView.Columns("place").HeaderText = "Place Of Supply"
 
@@ -195,9 +193,9 @@ Public Class GSTR1B2CS
         RptView.Columns("RATE").Width = 110
         RptView.Columns("RATE").HeaderText = "Rate"
 
-        RptView.Columns("rate").HeaderCell.Style.Alignment = DataGridViewContentAlignment.BottomRight
-        RptView.Columns("rate").DefaultCellStyle.Alignment = DataGridViewContentAlignment.BottomRight
-        RptView.Columns("rate").DefaultCellStyle.Format = "N2"
+        RptView.Columns("RATE").HeaderCell.Style.Alignment = DataGridViewContentAlignment.BottomRight
+        RptView.Columns("RATE").DefaultCellStyle.Alignment = DataGridViewContentAlignment.BottomRight
+        RptView.Columns("RATE").DefaultCellStyle.Format = "N2"
 
         RptView.Columns("txble").Width = 110
         RptView.Columns("txble").HeaderText = "Taxable Value"
@@ -342,6 +340,33 @@ Public Class GSTR1B2CS
             End If
             LblBc.Text = Brdata.Brnm
         Catch ex As Exception
+        End Try
+    End Sub
+    Private Sub BtnCsv_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+        Dim FlNm As String = Application.StartupPath & "\b2cs.csv"
+        Dim Ln As String
+        Dim Icol As Integer
+        Try
+            Using Sw As New StreamWriter(FlNm)
+                Ln = ""
+                For Icol = 0 To Totcols - 1
+                    If Icol > 0 Then Ln &= ","
+                    Ln &= """" & RptView.Columns(Icol).HeaderText & """"
+                Next
+                Sw.WriteLine(Ln)
+                For Each Rw As DataGridViewRow In RptView.Rows
+                    If Rw.IsNewRow Then Continue For
+                    Ln = ""
+                    For Icol = 0 To Totcols - 1
+                        If Icol > 0 Then Ln &= ","
+                        Ln &= """" & Trim(RnullS(Rw.Cells(Icol).Value)).Replace("""", """""") & """"
+                    Next
+                    Sw.WriteLine(Ln)
+                Next
+            End Using
+            MsgBox("Saved to " & FlNm)
+        Catch ex As Exception
+            MsgBox(Err.Description)
         End Try
     End Sub
 End Class
