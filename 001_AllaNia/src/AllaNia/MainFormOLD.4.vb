@@ -537,5 +537,11 @@ Partial Public Class MainFormOLD
         M.Show()
     End Sub
 
+    Private Sub Sales_Register_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Sales_Register.Click
+        Dim M As New SalesRegisterNew
+        M.MdiParent = Me
+        M.Show()
+    End Sub
+
 End Class
 End Namespace

@@ -134,13 +134,6 @@ Partial Public Class MainFormOLD
         End If
     End Sub
 
-    ' from MainFormOLD.4.vb: SalesRegisterNew
-    Private Sub Sales_Register_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Sales_Register.Click
-        Dim M As New SalesRegisterNew
-        M.MdiParent = Me
-        M.Show()
-    End Sub
-
     ' from MainFormOLD.4.vb: Salesmanwise
     Private Sub SalesSummaryToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalesSummaryToolStripMenuItem.Click
         Dim M As New Salesmanwise

@@ -342,6 +342,13 @@ Partial Public Class Mainform
 
     End Sub
 
+    Private Sub ToolBarToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Dim Lobj As New SalesRegisterNew
+        Lobj.MdiParent = Me
+        Lobj.Show()
+        Lobj.Focus()
+    End Sub
+
 End Class
 
 End Namespace

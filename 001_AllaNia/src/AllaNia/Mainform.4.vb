@@ -919,5 +919,12 @@ Partial Public Class Mainform
         form.Show()
     End Sub
 
+    Private Sub SalesRegisterToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalesRegisterToolStripMenuItem1.Click
+        ' Distinct from SalesRegisterToolStripMenuItem, which opens AcSalesRegNew.
+        Dim form As New SalesRegisterNew
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
 End Class
 End Namespace

@@ -5,14 +5,6 @@ Namespace allaNia
 Partial Public Class Mainform
     Inherits System.Windows.Forms.Form
 
-    ' from Mainform.2.vb: SalesRegisterNew
-    Private Sub ToolBarToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Dim Lobj As New SalesRegisterNew
-        Lobj.MdiParent = Me
-        Lobj.Show()
-        Lobj.Focus()
-    End Sub
-
     ' from Mainform.2.vb: Salesmanwise
     Private Sub StatusBarToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Dim Lobj As New Salesmanwise
@@ -86,14 +78,6 @@ Partial Public Class Mainform
     ' from Mainform.4.vb: Tfrcancel
     Private Sub TransferCancelToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TransferCancelToolStripMenuItem.Click
         Dim form As New Tfrcancel
-        form.MdiParent = Me
-        form.Show()
-    End Sub
-
-    ' from Mainform.4.vb: SalesRegisterNew
-    Private Sub SalesRegisterToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalesRegisterToolStripMenuItem1.Click
-        ' Distinct from SalesRegisterToolStripMenuItem, which opens AcSalesRegNew.
-        Dim form As New SalesRegisterNew
         form.MdiParent = Me
         form.Show()
     End Sub
