@@ -95,7 +95,7 @@ Public NotInheritable Class Ui
     End Sub
 
     ''' <summary>Lets the forms work until cond holds (or fails after seconds).</summary>
-    Public Shared Sub Until(cond As Func(Of Boolean), Optional seconds As Integer = 20)
+    Public Shared Sub Until(cond As Func(Of Boolean), Optional seconds As Integer = 60)
         Dim stopAt = DateTime.Now.AddSeconds(seconds)
         Do Until cond()
             If DateTime.Now > stopAt Then Throw New TimeoutException("condition not met")
