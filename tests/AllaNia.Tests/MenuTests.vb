@@ -14,9 +14,6 @@ Public Class MenuTests
                        If item.Text.Contains("Unit Selection") Then Continue For
                        ' Help > Contents starts the Windows calculator, which isn't here.
                        If item Is m.ContentsToolStripMenuItem Then Continue For
-                       ' The job imports list pending rows that no screen writes yet; the stand-in serves
-                       ' neither list (issue 20 is open for them).
-                       If item.Text.StartsWith("Job Import") Then Continue For
                        Ui.Errors.Clear()
                        Try
                            item.PerformClick()
