@@ -174,25 +174,25 @@ Public Class GpDate
 
         ' s_flg only carries the row marker, so it is hidden.
         DgvRpt.Columns("s_flg").Visible = False
-        DgvRpt.Columns("date").Width = 100
+        DgvRpt.Columns("Date").Width = 100
         DgvRpt.Columns("Sales").Width = 100
         DgvRpt.Columns("Cost").Width = 100
-        DgvRpt.Columns("gp").Width = 100
-        DgvRpt.Columns("gpper").Width = 100
-        DgvRpt.Columns("sales").HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleRight
-        DgvRpt.Columns("sales").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-        DgvRpt.Columns("sales").HeaderText = "Sales"
+        DgvRpt.Columns("Gp").Width = 100
+        DgvRpt.Columns("Gpper").Width = 100
+        DgvRpt.Columns("Sales").HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleRight
+        DgvRpt.Columns("Sales").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+        DgvRpt.Columns("Sales").HeaderText = "Sales"
 
         DgvRpt.Columns("Cost").HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleRight
-        DgvRpt.Columns("cost").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-        DgvRpt.Columns("cost").HeaderText = "Cost of Sales"
+        DgvRpt.Columns("Cost").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+        DgvRpt.Columns("Cost").HeaderText = "Cost of Sales"
 
         DgvRpt.Columns("Gp").HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleRight
         DgvRpt.Columns("Gp").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
         DgvRpt.Columns("Gpper").HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleRight
 
-        DgvRpt.Columns("gpper").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-        DgvRpt.Columns("gpper").HeaderText = "GP%"
+        DgvRpt.Columns("Gpper").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+        DgvRpt.Columns("Gpper").HeaderText = "GP%"
 
         ' Runs after DataSource is set, because it styles the grid rows that binding creates.
         Call Calc_Total()

@@ -125,8 +125,15 @@ Public Class RepSales
 
         Dtable2 = New DataTable
         Dtable2.Columns.Add(New DataColumn("Sn", GetType(String)))
-        Dtable2.Columns.Add(New DataColumn("Sales Man", GetType(String)))
+        Dtable2.Columns.Add(New DataColumn("Particulars", GetType(String)))
+        Dtable2.Columns.Add(New DataColumn("ByRate", GetType(String)))
+        Dtable2.Columns.Add(New DataColumn("SeRate", GetType(String)))
+        Dtable2.Columns.Add(New DataColumn("Profitp", GetType(String)))
+        Dtable2.Columns.Add(New DataColumn("Profit", GetType(String)))
+        Dtable2.Columns.Add(New DataColumn("Qty", GetType(String)))
+        Dtable2.Columns.Add(New DataColumn("UOM", GetType(String)))
         Dtable2.Columns.Add(New DataColumn("Amount", GetType(String)))
+        Dtable2.Columns.Add(New DataColumn("Rep", GetType(String)))
         Dtable2.Columns.Add(New DataColumn("s_flg", GetType(String)))
 
 
@@ -200,23 +207,23 @@ Public Class RepSales
         DgvRpt.ReadOnly = True
         DgvRpt.Columns("s_flg").Visible = False
         DgvRpt.Columns("Particulars").Width = 300
-        DgvRpt.Columns("byrate").Width = 100
-        DgvRpt.Columns("Byrate").HeaderText = "Cost"
-        DgvRpt.Columns("Serate").Width = 100
+        DgvRpt.Columns("ByRate").Width = 100
+        DgvRpt.Columns("ByRate").HeaderText = "Cost"
+        DgvRpt.Columns("SeRate").Width = 100
         DgvRpt.Columns("Amount").Width = 100
         DgvRpt.Columns("Qty").Width = 100
         DgvRpt.Columns("Profitp").Width = 100
         DgvRpt.Columns("Profit").Width = 100
-        DgvRpt.Columns("byrate").HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleRight
-        DgvRpt.Columns("byrate").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-        DgvRpt.Columns("serate").HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleRight
-        DgvRpt.Columns("serate").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-        DgvRpt.Columns("serate").HeaderText = "Se.Rate"
-        DgvRpt.Columns("amount").HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleRight
-        DgvRpt.Columns("amount").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+        DgvRpt.Columns("ByRate").HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleRight
+        DgvRpt.Columns("ByRate").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+        DgvRpt.Columns("SeRate").HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleRight
+        DgvRpt.Columns("SeRate").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+        DgvRpt.Columns("SeRate").HeaderText = "Se.Rate"
+        DgvRpt.Columns("Amount").HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleRight
+        DgvRpt.Columns("Amount").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
         DgvRpt.Columns("Profitp").HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleRight
         DgvRpt.Columns("Profitp").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-        DgvRpt.Columns("profitp").HeaderText = "Profit%"
+        DgvRpt.Columns("Profitp").HeaderText = "Profit%"
         DgvRpt.Columns("Profit").HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleRight
         DgvRpt.Columns("Profit").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
         DgvRpt.Columns("Qty").HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleRight

@@ -177,8 +177,8 @@ Public Class RepwiseCusSales
         DgvRpt.Columns.Item("s_flg").Visible = False
         DgvRpt.Columns.Item("Description").Width = 300
         DgvRpt.Columns.Item("Amount").Width = 100
-        DgvRpt.Columns.Item("amount").HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleRight
-        DgvRpt.Columns.Item("amount").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+        DgvRpt.Columns.Item("Amount").HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleRight
+        DgvRpt.Columns.Item("Amount").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
         Calc_Total()
     End Sub
     Private Sub Calc_Total()
