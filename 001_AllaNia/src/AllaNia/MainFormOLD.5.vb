@@ -369,5 +369,11 @@ Partial Public Class MainFormOLD
         n.Show()
     End Sub
 
+    Private Sub Barcode_Print_Click(sender As Object, e As EventArgs) Handles Barcode_Print.Click
+        Dim new_barcode_print As New Barcode
+        new_barcode_print.MdiParent = Me
+        new_barcode_print.Show()
+    End Sub
+
 End Class
 End Namespace

@@ -190,13 +190,6 @@ Partial Public Class MainFormOLD
         newiss.Show()
     End Sub
 
-    ' from MainFormOLD.5.vb: Barcode
-    Private Sub Barcode_Print_Click(sender As Object, e As EventArgs) Handles Barcode_Print.Click
-        Dim new_barcode_print As New Barcode
-        new_barcode_print.MdiParent = Me
-        new_barcode_print.Show()
-    End Sub
-
     ' from MainFormOLD.5.vb: MthSalesNew
     Private Sub Month_Wise_Sales_Click(sender As Object, e As EventArgs) Handles Month_Wise_Sales.Click
         Dim New_Month_Wise_Sales As New MthSalesNew

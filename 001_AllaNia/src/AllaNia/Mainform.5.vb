@@ -642,5 +642,11 @@ Partial Public Class Mainform
         l.Show()
     End Sub
 
+    Private Sub BarcodePrintToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BarcodePrintToolStripMenuItem.Click
+        Dim bc As New Barcode
+        bc.MdiParent = Me
+        bc.Show()
+    End Sub
+
 End Class
 End Namespace

@@ -251,13 +251,6 @@ Partial Public Class Mainform
         form.Show()
     End Sub
 
-    ' from Mainform.5.vb: Barcode
-    Private Sub BarcodePrintToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BarcodePrintToolStripMenuItem.Click
-        Dim bc As New Barcode
-        bc.MdiParent = Me
-        bc.Show()
-    End Sub
-
     ' from Mainform.5.vb: StockEntry
     Private Sub PDTConversionToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PDTConversionToolStripMenuItem.Click
         Dim frm As New StockEntry
