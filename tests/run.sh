@@ -5,6 +5,14 @@
 set -uo pipefail
 cd "$(dirname "$0")/.."
 dotnet build AllaNia.sln -v q -clp:NoSummary -nologo || exit 1
+# The tests run on a database of their own, made afresh each run from the schema and seed files: any
+# stand-in already running on the default ports is stopped first (its data is kept), and the tests' one
+# is stopped at the end.
+bash stubs/DBService/stop.sh
+export ALLANIA_PGDATA=/tmp/allania-test-pgdata
+bash stubs/DBService/stop.sh
+rm -rf "$ALLANIA_PGDATA" "$ALLANIA_PGDATA".*
+trap 'bash stubs/DBService/stop.sh' EXIT
 bash stubs/DBService/start.sh || exit 1
 pkgs=$(dotnet nuget locals global-packages -l | sed 's/^global-packages: //')
 export MONO_IOMAP=all
