@@ -375,5 +375,29 @@ Partial Public Class MainFormOLD
         new_barcode_print.Show()
     End Sub
 
+    Private Sub Transfer_Register_Click(sender As Object, e As EventArgs) Handles Transfer_Register.Click
+        Dim Newtranregfrm As New TfrRegisterNew
+        Newtranregfrm.MdiParent = Me
+        Newtranregfrm.Show()
+    End Sub
+
+    Private Sub dcreg_Click(sender As Object, e As EventArgs) Handles dcreg.Click
+        Dim n As New DcRegister()
+        n.MdiParent = Me
+        n.Show()
+    End Sub
+
+    Private Sub DC_Register_Detailed_Click(sender As Object, e As EventArgs) Handles DC_Register_Detailed.Click
+        Dim n As New DCRegDet()
+        n.MdiParent = Me
+        n.Show()
+    End Sub
+
+    Private Sub Transfer_Register_Detailed_Click(sender As Object, e As EventArgs) Handles Transfer_Register_Detailed.Click
+        Dim n As New TfrRegDet()
+        n.MdiParent = Me
+        n.Show()
+    End Sub
+
 End Class
 End Namespace

@@ -141,13 +141,6 @@ Partial Public Class MainFormOLD
         M.Show()
     End Sub
 
-    ' from MainFormOLD.4.vb: SalRegDet
-    Private Sub BillWiseSalesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BillWiseSalesToolStripMenuItem.Click
-        Dim M As New SalRegDet
-        M.MdiParent = Me
-        M.Show()
-    End Sub
-
     ' from MainFormOLD.5.vb: PurchaseRegBillwise
     Private Sub Bill_Wise_Purchase_Click(sender As Object, e As EventArgs) Handles Bill_Wise_Purchase.Click
         Dim New_Billwise_purchase As New PurchaseRegBillwise()
@@ -174,13 +167,6 @@ Partial Public Class MainFormOLD
         Dim Newpackchangefrm As New PackChange
         Newpackchangefrm.MdiParent = Me
         Newpackchangefrm.Show()
-    End Sub
-
-    ' from MainFormOLD.5.vb: TfrRegisterNew
-    Private Sub Transfer_Register_Click(sender As Object, e As EventArgs) Handles Transfer_Register.Click
-        Dim Newtranregfrm As New TfrRegisterNew
-        Newtranregfrm.MdiParent = Me
-        Newtranregfrm.Show()
     End Sub
 
     ' from MainFormOLD.5.vb: Locissue
@@ -211,13 +197,6 @@ Partial Public Class MainFormOLD
         n.Show()
     End Sub
 
-    ' from MainFormOLD.5.vb: DcRegister
-    Private Sub dcreg_Click(sender As Object, e As EventArgs) Handles dcreg.Click
-        Dim n As New DcRegister()
-        n.MdiParent = Me
-        n.Show()
-    End Sub
-
     ' from MainFormOLD.5.vb: ProCusMthSales
     Private Sub Productwise_Customerwise_Monthwise_Sales_Click(sender As Object, e As EventArgs) Handles Productwise_Customerwise_Monthwise_Sales.Click
         Dim n As New ProCusMthSales()
@@ -228,20 +207,6 @@ Partial Public Class MainFormOLD
     ' from MainFormOLD.5.vb: QuotDetReg
     Private Sub Quotation_Register_Detailed_Click(sender As Object, e As EventArgs) Handles Quotation_Register_Detailed.Click
         Dim n As New QuotDetReg()
-        n.MdiParent = Me
-        n.Show()
-    End Sub
-
-    ' from MainFormOLD.5.vb: DCRegDet
-    Private Sub DC_Register_Detailed_Click(sender As Object, e As EventArgs) Handles DC_Register_Detailed.Click
-        Dim n As New DCRegDet()
-        n.MdiParent = Me
-        n.Show()
-    End Sub
-
-    ' from MainFormOLD.5.vb: TfrRegDet
-    Private Sub Transfer_Register_Detailed_Click(sender As Object, e As EventArgs) Handles Transfer_Register_Detailed.Click
-        Dim n As New TfrRegDet()
         n.MdiParent = Me
         n.Show()
     End Sub

@@ -926,5 +926,40 @@ Partial Public Class Mainform
         form.Show()
     End Sub
 
+    Private Sub BillwiseSalesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BillwiseSalesToolStripMenuItem.Click
+        ' Bill-wise sales opens SalRegDet.
+        Dim form As New SalRegDet
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    Private Sub DCRegisterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DCRegisterToolStripMenuItem.Click
+        Dim form As New DcRegister
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    Private Sub DCRegisterDetailedToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DCRegisterDetailedToolStripMenuItem.Click
+        Dim form As New DCRegDet
+        form.MdiParent = Me
+        form.Show()
+
+    End Sub
+
+    Private Sub TransferRegisterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TransferRegisterToolStripMenuItem.Click
+        Dim form As New TfrRegisterNew
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    ''' <summary>
+    ''' Like Aclist, TfrRegDet names both the menu field and the form type created here.
+    ''' </summary>
+    Private Sub TfrRegDet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TfrRegDet.Click
+        Dim form As New TfrRegDet
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
 End Class
 End Namespace

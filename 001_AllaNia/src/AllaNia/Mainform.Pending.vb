@@ -82,14 +82,6 @@ Partial Public Class Mainform
         form.Show()
     End Sub
 
-    ' from Mainform.4.vb: SalRegDet
-    Private Sub BillwiseSalesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BillwiseSalesToolStripMenuItem.Click
-        ' Bill-wise sales opens SalRegDet.
-        Dim form As New SalRegDet
-        form.MdiParent = Me
-        form.Show()
-    End Sub
-
     ' from Mainform.4.vb: SalesRetRegisterNew
     Private Sub SalesReturnRegisterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalesReturnRegisterToolStripMenuItem.Click
         ' Separate from the accounts sales return register, which opens AcSalesRetRegNew.
@@ -111,21 +103,6 @@ Partial Public Class Mainform
         Dim forms As New deptwisesales
         forms.MdiParent = Me
         forms.Show()
-    End Sub
-
-    ' from Mainform.4.vb: DcRegister
-    Private Sub DCRegisterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DCRegisterToolStripMenuItem.Click
-        Dim form As New DcRegister
-        form.MdiParent = Me
-        form.Show()
-    End Sub
-
-    ' from Mainform.4.vb: DCRegDet
-    Private Sub DCRegisterDetailedToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DCRegisterDetailedToolStripMenuItem.Click
-        Dim form As New DCRegDet
-        form.MdiParent = Me
-        form.Show()
-
     End Sub
 
     ' from Mainform.4.vb: salesmanwise
@@ -162,23 +139,6 @@ Partial Public Class Mainform
     ' from Mainform.4.vb: QuotDetReg
     Private Sub ToolStripMenuquotdetreg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuquotdetreg.Click
         Dim form As New QuotDetReg
-        form.MdiParent = Me
-        form.Show()
-    End Sub
-
-    ' from Mainform.4.vb: TfrRegisterNew
-    Private Sub TransferRegisterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TransferRegisterToolStripMenuItem.Click
-        Dim form As New TfrRegisterNew
-        form.MdiParent = Me
-        form.Show()
-    End Sub
-
-    ' from Mainform.4.vb: TfrRegDet
-    ''' <summary>
-    ''' Like Aclist, TfrRegDet names both the menu field and the form type created here.
-    ''' </summary>
-    Private Sub TfrRegDet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TfrRegDet.Click
-        Dim form As New TfrRegDet
         form.MdiParent = Me
         form.Show()
     End Sub

@@ -1,0 +1,80 @@
+' Stand-in for the DBService web service: the web methods of the sales registers (Inventory > Reports
+' > Sales Reports): Billwise Sales, the DC and transfer registers (summary, a document's lines, and
+' detailed), and the Cancelled Bills report. They are given the inventory catalog; the documents
+' (salhead/saldet, dcsalhead/dcsaldet, tfrhead/tfrdet of sql/accounts.Sales.sql) are in the accounts
+' catalog of the same year (SalesCon, Service.SalesReports.vb).
+Namespace allaNia.DBService
+Partial Public Class DBService
+
+    ''' <summary>One row per document of head table Hd in the period and branch (Id opens its lines).</summary>
+    Private Function RegBills(ByVal Scon As String, ByVal Hd As String, ByVal Dtfr As String, ByVal Dtto As String, ByVal Brcod As String) As DataSet
+        Return GetDataSet(SalesCon(Scon), "select h.sh_id as ""Id"", h.sh_no as ""BillNo"", to_char(h.sh_dt, 'DD/MM/YYYY') as ""Date"", " &
+            "coalesce(nullif(h.sh_name, ''), h.sh_cucod) as ""Party"", coalesce(h.sh_amt, 0) as ""Amount"", coalesce(h.sh_disamt, 0) as ""Discount"", " &
+            "coalesce(h.sh_tax, 0) + coalesce(h.sh_cess, 0) as ""Tax"", " & SalesNet & " as ""Net"" " &
+            "from " & Hd & " h where h.sh_dt >= @f and h.sh_dt < @t and (@bc = '' or h.sh_brcod = @bc) order by h.sh_dt, h.sh_id",
+            "f", StmDate(Dtfr), "t", StmDate(Dtto).AddDays(1), "bc", Trim(Brcod))
+    End Function
+
+    ' The columns of a document line (d), as fvGetSalregdet gives them.
+    Private Const RegLine As String = "d.sd_pc as ""Code"", d.sd_pn as ""Product"", d.sd_qty / coalesce(nullif(d.sd_bun, 0), 1) as ""Qty"", " &
+        "d.sd_frq / coalesce(nullif(d.sd_bun, 0), 1) as ""Free"", d.sd_bun as ""Pack"", d.sd_srt as ""Rate"", coalesce(d.sd_amt, 0) as ""Amount"", " &
+        "coalesce(d.sd_disamt, 0) as ""Discount"", coalesce(d.sd_taxamt, 0) + coalesce(d.sd_cessamt, 0) as ""Tax"", " &
+        LineValue & " + coalesce(d.sd_taxamt, 0) + coalesce(d.sd_cessamt, 0) as ""Net"" "
+
+    ''' <summary>The lines of document iD of line table Det.</summary>
+    Private Function RegBillLines(ByVal Scon As String, ByVal Det As String, ByVal iD As Double) As DataSet
+        Return GetDataSet(SalesCon(Scon), "select " & RegLine & "from " & Det & " d where d.sd_shid = @id order by d.sd_slno", "id", CLng(iD))
+    End Function
+
+    ''' <summary>The lines of every document of the period and branch, each with its document's number, date and party.</summary>
+    Private Function RegDetLines(ByVal Scon As String, ByVal Hd As String, ByVal Det As String, ByVal Dtfr As String, ByVal Dtto As String, ByVal Brcod As String) As DataSet
+        Return GetDataSet(SalesCon(Scon), "select h.sh_no as ""BillNo"", to_char(h.sh_dt, 'DD/MM/YYYY') as ""Date"", " &
+            "coalesce(nullif(h.sh_name, ''), h.sh_cucod) as ""Party"", " & RegLine &
+            "from " & Hd & " h join " & Det & " d on d.sd_shid = h.sh_id where h.sh_dt >= @f and h.sh_dt < @t and (@bc = '' or h.sh_brcod = @bc) " &
+            "order by h.sh_dt, h.sh_id, d.sd_slno",
+            "f", StmDate(Dtfr), "t", StmDate(Dtto).AddDays(1), "bc", Trim(Brcod))
+    End Function
+
+    ''' <summary>Billwise Sales (SalRegDet).</summary>
+    Public Function fvGetDetSalReg(ByVal Sc As String, ByVal Dtfr As String, ByVal Dtto As String, ByVal Brcod As String) As DataSet
+        Return RegDetLines(Sc, "salhead", "saldet", Dtfr, Dtto, Brcod)
+    End Function
+
+    ''' <summary>DC Register (DcRegister).</summary>
+    Public Function fvGetDCreg(ByVal Scon As String, ByVal Dtfr As String, ByVal Dtto As String, ByVal Brcod As String, ByVal Wsname As String, ByVal WsPwd As String) As DataSet
+        Return RegBills(Scon, "dcsalhead", Dtfr, Dtto, Brcod)
+    End Function
+
+    Public Function fvGetDCregdet(ByVal Scon As String, ByVal iD As Double, ByVal brcod As String, ByVal Usr As String, ByVal Pwd As String) As DataSet
+        Return RegBillLines(Scon, "dcsaldet", iD)
+    End Function
+
+    ''' <summary>DC Register Detailed (DCRegDet).</summary>
+    Public Function fvGetDetDCReg(ByVal Sc As String, ByVal Dtfr As String, ByVal Dtto As String, ByVal Brcod As String) As DataSet
+        Return RegDetLines(Sc, "dcsalhead", "dcsaldet", Dtfr, Dtto, Brcod)
+    End Function
+
+    ''' <summary>Transfer Register (TfrRegisterNew): Party is the branch the stock went to.</summary>
+    Public Function fvGetTfrreg(ByVal Scon As String, ByVal Dtfr As String, ByVal Dtto As String, ByVal Brcod As String, ByVal Wsname As String, ByVal WsPwd As String) As DataSet
+        Return RegBills(Scon, "tfrhead", Dtfr, Dtto, Brcod)
+    End Function
+
+    Public Function fvGetTFRregdet(ByVal Scon As String, ByVal iD As Double, ByVal brcod As String, ByVal Usr As String, ByVal Pwd As String) As DataSet
+        Return RegBillLines(Scon, "tfrdet", iD)
+    End Function
+
+    ''' <summary>Transfer Register Detailed (TfrRegDet).</summary>
+    Public Function fvGetDetTFRReg(ByVal Sc As String, ByVal Dtfr As String, ByVal Dtto As String, ByVal Brcod As String) As DataSet
+        Return RegDetLines(Sc, "tfrhead", "tfrdet", Dtfr, Dtto, Brcod)
+    End Function
+
+    ''' <summary>Cancelled Bills (CancelledReport): the sales bills of the period that fsCancelBill flagged 'C'.</summary>
+    Public Function GetCancelledBill(ByVal sConnStr As String, ByVal FromDt As String, ByVal ToDt As String, ByVal BRCOD As String, ByVal WsName As String, ByVal WsPwd As String) As DataSet
+        Return GetDataSet(SalesCon(sConnStr), "select h.sh_id as ""Id"", h.sh_no as ""BillNo"", to_char(h.sh_dt, 'DD/MM/YYYY') as ""Date"", " &
+            "coalesce(nullif(h.sh_name, ''), h.sh_cucod) as ""Party"", coalesce(h.sh_place, '') as ""Place"", coalesce(h.sh_amt, 0) as ""Amount"", " &
+            "coalesce(h.sh_tax, 0) + coalesce(h.sh_cess, 0) as ""Tax"", " & SalesNet & " as ""Net"", h.sh_usr as ""User"", h.sh_rem as ""Remark"" " &
+            "from salhead h where h.sh_dt >= @f and h.sh_dt < @t and (@bc = '' or h.sh_brcod = @bc) and h.sh_flg = 'C' order by h.sh_dt, h.sh_id",
+            "f", StmDate(FromDt), "t", StmDate(ToDt).AddDays(1), "bc", Trim(BRCOD))
+    End Function
+End Class
+End Namespace
