@@ -1,0 +1,169 @@
+Imports allaNia
+
+''' <summary>The sales registers (Inventory > Reports > Sales Reports) over bills that Billing saves on
+''' the working date: the product S2P1 sold, sent on a delivery note or transferred.</summary>
+Public Class SalesRegisterTests
+    ''' <summary>A pen S2P1 at 10 with stock at HO, sold to the sales account SALES.</summary>
+    Private Shared Sub Seed()
+        Account("SALES", "SALES ACCOUNT", "SA")
+        Dim Srv As New DBService.DBService With {.Url = m_URL}
+        For Each s In {"insert into promas (pm_cod, pm_nm, pm_un, pm_srt, pm_saaccod) select 'S2P1', 'S2 PEN', 1, 10, 'SALES' where not exists (select 1 from promas where pm_cod = 'S2P1')",
+                       "insert into stomas (st_cod, st_pmid, st_brcod, st_qty, st_nrt, st_srt, st_mrp) select 'S2P1', pm_id, 'HO', 500, 6, 10, 12 from promas where pm_cod = 'S2P1' and not exists (select 1 from stomas where st_cod = 'S2P1')"}
+            Assert.True(Srv.fbUPDAquery(m_Constring, s, "", ""), s)
+        Next
+    End Sub
+
+    ''' <summary>Saves a bill of Qty pens through Billing (its menu item, bill type Typ: 0 sales, 1
+    ''' transfer, 2 DC) to Party, pasted through its DataLoader; returns the head table's new row (sh_id, sh_no).</summary>
+    Private Shared Function Bill(m As Mainform, typ As Integer, party As String, qty As Integer) As DataRow
+        Seed()
+        Dim hd = {"salhead", "tfrhead", "dcsalhead"}(typ)
+        Dim last = CLng(Q("select coalesce(max(sh_id), 0) from " & hd).Rows(0)(0))
+        m.BillingToolStripMenuItem.PerformClick()
+        Dim b = m.MdiChildren.OfType(Of Billing)().Last()
+        b.CmbBtyp.SelectedIndex = typ
+        b.TxtRc.Text = "R01"
+        b.TxtCrCode.Text = party
+        Dim t As New System.Windows.Forms.Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               Dim d = Ui.Open(Of DataLoader)()
+                               If d Is Nothing OrElse Not d.Visible Then Exit Sub
+                               t.Stop()
+                               Clipboard.SetText("S2P1" & vbTab & "S2 PEN" & vbTab & qty & vbTab & "0" & vbTab & "10" & vbTab & "0" & vbCrLf)
+                               d.BtnPaste.PerformClick()
+                               d.BtnOk.PerformClick()
+                           End Sub
+        t.Start()
+        b.BtnDataloader.PerformClick()
+        b.ChkPrint.Checked = False
+        Ui.CloseModalForms = True
+        Try
+            b.BtnPrint.PerformClick()
+        Finally
+            Ui.CloseModalForms = False
+        End Try
+        Dim r = Q("select sh_id, sh_no from " & hd & " where sh_id > " & last & " order by sh_id desc")
+        Assert.True(r.Rows.Count > 0, "Billing saved no bill: " & Ui.LastMessage())
+        For Each v In Application.OpenForms.OfType(Of Rpt_Viewer)().ToList()
+            v.Close()
+        Next
+        b.Close()
+        Return r.Rows(0)
+    End Function
+
+    ''' <summary>The rows a register's grid is bound to, one "|"-joined string per row.</summary>
+    Private Shared Function Shown(f As Form) As List(Of String)
+        Return CType(GridSource(f), DataTable).Rows.Cast(Of DataRow)().Select(Function(x) String.Join("|", x.ItemArray.Select(Function(v) Convert.ToString(v).Trim()))).ToList()
+    End Function
+
+    ''' <summary>Shows a register's working date.</summary>
+    Private Shared Sub ShowDay(fr As DateTimePicker, til As DateTimePicker, ok As Button)
+        fr.Value = m_Date
+        til.Value = m_Date
+        ok.PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub Billwise_sales_shows_the_lines_of_a_bill()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Dim no = Trim(CStr(Bill(m, 0, "C001", 3)("sh_no")))
+                   Dim f = OpenFrom(Of SalRegDet)(m.BillwiseSalesToolStripMenuItem)
+                   ShowDay(f.DtpFr, f.DtPto, f.BtnOk)
+                   Assert.Contains(Shown(f), Function(x) x.StartsWith(no & "|") AndAlso x.Contains("|S2P1|S2 PEN|3|") AndAlso x.EndsWith("|30"))
+                   f.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DC_register_shows_a_delivery_note_and_its_lines()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Dim r = Bill(m, 2, "C001", 4)
+                   Dim f = OpenFrom(Of DcRegister)(m.DCRegisterToolStripMenuItem)
+                   ShowDay(f.DtpFr, f.DtPto, f.BtnOk)
+                   Dim h = Enumerable.Range(0, f.GridView1.DataRowCount).First(Function(i) CLng(f.GridView1.GetRowCellValue(i, "Id")) = CLng(r("sh_id")))
+                   Assert.Equal(40.0, CDbl(f.GridView1.GetRowCellValue(h, "Net")))
+                   f.GridView1.FocusedRowHandle = h
+                   Call_(f, "GridView1_KeyDown", f.GridView1, New KeyEventArgs(Keys.Enter))
+                   Assert.Equal("S2 PEN", Shown(f).Single().Split("|"c)(1))
+                   f.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DC_register_detailed_shows_the_lines_of_a_delivery_note()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Dim no = Trim(CStr(Bill(m, 2, "C001", 6)("sh_no")))
+                   Dim f = OpenFrom(Of DCRegDet)(m.DCRegisterDetailedToolStripMenuItem)
+                   ShowDay(f.DtpFr, f.DtPto, f.BtnOk)
+                   Assert.Contains(Shown(f), Function(x) x.StartsWith(no & "|") AndAlso x.Contains("|S2P1|S2 PEN|6|"))
+                   f.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Transfer_register_shows_a_transfer_and_its_lines()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Dim r = Bill(m, 1, "C001", 5)
+                   Dim f = OpenFrom(Of TfrRegisterNew)(m.TransferRegisterToolStripMenuItem)
+                   ShowDay(f.DtpFr, f.DtPto, f.BtnOk)
+                   Dim h = Enumerable.Range(0, f.GridView1.DataRowCount).First(Function(i) CLng(f.GridView1.GetRowCellValue(i, "Id")) = CLng(r("sh_id")))
+                   Assert.Equal(Trim(CStr(r("sh_no"))), Trim(CStr(f.GridView1.GetRowCellValue(h, "BillNo"))))
+                   f.GridView1.FocusedRowHandle = h
+                   Call_(f, "GridView1_KeyDown", f.GridView1, New KeyEventArgs(Keys.Enter))
+                   Assert.Equal(5.0, CDbl(CType(GridSource(f), DataTable).Rows.Cast(Of DataRow)().Single()("Qty")))
+                   f.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Transfer_register_detailed_shows_the_lines_of_a_transfer()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Dim no = Trim(CStr(Bill(m, 1, "C001", 7)("sh_no")))
+                   Dim f = OpenFrom(Of TfrRegDet)(m.TfrRegDet)
+                   ShowDay(f.DtpFr, f.DtPto, f.BtnOk)
+                   Assert.Contains(Shown(f), Function(x) x.StartsWith(no & "|") AndAlso x.Contains("|S2P1|S2 PEN|7|"))
+                   f.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Cancelled_bills_shows_a_bill_cancelled_through_bill_cancel()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Dim no = Trim(CStr(Bill(m, 0, "C001", 2)("sh_no")))
+                   Dim c = OpenFrom(Of Billcancel)(m.BillCancelToolStripMenuItem)
+                   c.TxtBillno.Text = no
+                   Assert.False(Validate(c, "TxtBillno_Validating"))
+                   Ui.AnswerYes = True
+                   Try
+                       c.BtnCancelOk.PerformClick()
+                   Finally
+                       Ui.AnswerYes = False
+                   End Try
+                   Assert.Equal("Bill Cancelled", Ui.LastMessage())
+                   c.Close()
+                   Dim f = OpenFrom(Of CancelledReport)(m.CancelledBillsToolStripMenuItem)
+                   ShowDay(f.DtpFr, f.DtPto, f.BtnOk)
+                   Assert.Contains(Shown(f), Function(x) x.Contains("|" & no & "|") AndAlso x.Contains("|20|"))
+                   f.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub A_register_keeps_the_focus_on_an_unknown_branch()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Dim f = OpenFrom(Of DcRegister)(m.DCRegisterToolStripMenuItem)
+                   f.txtBc.Text = "S2X"
+                   Assert.True(Validate(f, "txtBc_Validating"))
+                   f.txtBc.Text = "HO"
+                   Assert.False(Validate(f, "txtBc_Validating"))
+                   f.Close()
+               End Sub)
+    End Sub
+End Class
