@@ -191,3 +191,25 @@ create table tfrhead (like salhead including defaults including identity);
 alter table tfrhead add primary key (sh_id);
 create table tfrdet (like saldet including defaults including identity);
 alter table tfrdet add primary key (sd_id);
+
+-- Quotations (QUOTE, fsUpdateQUOTE; reloaded by fvGetQUOTFOREDIT): the bill's head and lines, with
+-- the quotation's notes, currency and approval (sh_approvalflg 0 open; a bill made from it sets 5,
+-- sh_billno and sh_billshid), numbered by the Branch Master's br_quot.
+create table quothead (like salhead including defaults including identity);
+alter table quothead add primary key (sh_id);
+alter table quothead add column sh_approvalflg int default 0, add column sh_billno citext, add column sh_billshid bigint,
+    add column sh_notes citext, add column sh_nar citext, add column sh_export int default 0, add column sh_curcod citext,
+    add column sh_currate float8, add column sh_curname citext, add column sh_decpos int;
+create table quotdet (like saldet including defaults including identity);
+alter table quotdet add primary key (sd_id);
+alter table quotdet add column sd_rem2 citext, add column sd_rem3 citext;
+
+-- Sales returns (CreditNote, fsUpdateSalesreturn): the bill's head and lines (sh_ordno the bill
+-- returned, sh_refdt its date; sd_shid/sd_dcsdid the bill line), numbered by br_sretno; the stock
+-- comes back into stomas and the return is posted as a sales-return voucher.
+create table srethead (like salhead including defaults including identity);
+alter table srethead add primary key (sh_id);
+alter table srethead add column sh_refdt timestamp, add column sh_adjno citext, add column sh_adjamt float8 default 0;
+create table sretdet (like saldet including defaults including identity);
+alter table sretdet add primary key (sd_id);
+alter table sretdet add column sd_salshid bigint, add column sd_salsdid bigint;
