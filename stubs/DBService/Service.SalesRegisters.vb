@@ -1,18 +1,20 @@
 ' Stand-in for the DBService web service: the web methods of the sales registers (Inventory > Reports
-' > Sales Reports): Billwise Sales, the DC and transfer registers (summary, a document's lines, and
-' detailed), and the Cancelled Bills report. They are given the inventory catalog; the documents
-' (salhead/saldet, dcsalhead/dcsaldet, tfrhead/tfrdet of sql/accounts.Sales.sql) are in the accounts
-' catalog of the same year (SalesCon, Service.SalesReports.vb).
+' > Sales Reports): Billwise Sales, the DC, transfer, sales return and quotation registers (summary, a
+' document's lines, and detailed), Quotation Status and the Cancelled Bills report. They are given
+' the inventory catalog; the documents (salhead/saldet, dcsalhead/dcsaldet, tfrhead/tfrdet,
+' srethead/sretdet, quothead/quotdet of sql/accounts.Sales.sql) are in the accounts catalog of the
+' same year (SalesCon, Service.SalesReports.vb).
 Namespace allaNia.DBService
 Partial Public Class DBService
 
-    ''' <summary>One row per document of head table Hd in the period and branch (Id opens its lines).</summary>
-    Private Function RegBills(ByVal Scon As String, ByVal Hd As String, ByVal Dtfr As String, ByVal Dtto As String, ByVal Brcod As String) As DataSet
+    ''' <summary>One row per document of head table Hd in the period and branch, of party Code ("" every
+    ''' one) (Id opens its lines).</summary>
+    Private Function RegBills(ByVal Scon As String, ByVal Hd As String, ByVal Dtfr As String, ByVal Dtto As String, ByVal Brcod As String, Optional ByVal Code As String = "") As DataSet
         Return GetDataSet(SalesCon(Scon), "select h.sh_id as ""Id"", h.sh_no as ""BillNo"", to_char(h.sh_dt, 'DD/MM/YYYY') as ""Date"", " &
             "coalesce(nullif(h.sh_name, ''), h.sh_cucod) as ""Party"", coalesce(h.sh_amt, 0) as ""Amount"", coalesce(h.sh_disamt, 0) as ""Discount"", " &
             "coalesce(h.sh_tax, 0) + coalesce(h.sh_cess, 0) as ""Tax"", " & SalesNet & " as ""Net"" " &
-            "from " & Hd & " h where h.sh_dt >= @f and h.sh_dt < @t and (@bc = '' or h.sh_brcod = @bc) order by h.sh_dt, h.sh_id",
-            "f", StmDate(Dtfr), "t", StmDate(Dtto).AddDays(1), "bc", Trim(Brcod))
+            "from " & Hd & " h where h.sh_dt >= @f and h.sh_dt < @t and (@bc = '' or h.sh_brcod = @bc) and (@cu = '' or h.sh_cucod = @cu) order by h.sh_dt, h.sh_id",
+            "f", StmDate(Dtfr), "t", StmDate(Dtto).AddDays(1), "bc", Trim(Brcod), "cu", Trim(Code))
     End Function
 
     ' The columns of a document line (d), as fvGetSalregdet gives them.
@@ -66,6 +68,47 @@ Partial Public Class DBService
     ''' <summary>Transfer Register Detailed (TfrRegDet).</summary>
     Public Function fvGetDetTFRReg(ByVal Sc As String, ByVal Dtfr As String, ByVal Dtto As String, ByVal Brcod As String) As DataSet
         Return RegDetLines(Sc, "tfrhead", "tfrdet", Dtfr, Dtto, Brcod)
+    End Function
+
+    ''' <summary>Sales Return Register (SalesRetRegisterNew).</summary>
+    Public Function GetSretReg(ByVal sConnStr As String, ByVal FromDt As String, ByVal ToDt As String, ByVal BRCOD As String, ByVal WsName As String, ByVal WsPwd As String) As DataSet
+        Return RegBills(sConnStr, "srethead", FromDt, ToDt, BRCOD)
+    End Function
+
+    Public Function fvGetSretregdet(ByVal Scon As String, ByVal iD As Double, ByVal brcod As String, ByVal Usr As String, ByVal Pwd As String) As DataSet
+        Return RegBillLines(Scon, "sretdet", iD)
+    End Function
+
+    ''' <summary>Sales Return Detailed Register (SRetRegDet).</summary>
+    Public Function fvGetDetSretReg(ByVal Sc As String, ByVal Dtfr As String, ByVal Dtto As String, ByVal Brcod As String) As DataSet
+        Return RegDetLines(Sc, "srethead", "sretdet", Dtfr, Dtto, Brcod)
+    End Function
+
+    ''' <summary>Quotation Register (QTNRegNew): the quotations to customer Code ("" every one).</summary>
+    Public Function fvGetQuotreg(ByVal Scon As String, ByVal Dtfr As String, ByVal Dtto As String, ByVal Brcod As String, ByVal Code As String, ByVal Wsname As String, ByVal WsPwd As String) As DataSet
+        Return RegBills(Scon, "quothead", Dtfr, Dtto, Brcod, Code)
+    End Function
+
+    Public Function fvGetQUOTEregdet(ByVal Scon As String, ByVal iD As Double, ByVal brcod As String, ByVal Usr As String, ByVal Pwd As String) As DataSet
+        Return RegBillLines(Scon, "quotdet", iD)
+    End Function
+
+    ''' <summary>Quotation Detailed Register (QuotDetReg).</summary>
+    Public Function fvGetDetQuoteReg(ByVal Sc As String, ByVal Dtfr As String, ByVal Dtto As String, ByVal Brcod As String) As DataSet
+        Return RegDetLines(Sc, "quothead", "quotdet", Dtfr, Dtto, Brcod)
+    End Function
+
+    ''' <summary>
+    ''' Quotation Status (QuoteStatus): the quotations of the period, Opt 0 those still open
+    ''' (sh_approvalflg 0), 1 those closed (a bill made from it: its number), 2 all.
+    ''' </summary>
+    Public Function fvGetQUOTSTATUS(ByVal Scon As String, ByVal Dtf As String, ByVal Dtt As String, ByVal Opt As Integer, ByVal BRCOD As String, ByVal wusr As String, ByVal Wpwd As String) As DataSet
+        Return GetDataSet(SalesCon(Scon), "select h.sh_no as ""QuotNo"", to_char(h.sh_dt, 'DD/MM/YYYY') as ""Date"", " &
+            "coalesce(nullif(h.sh_name, ''), h.sh_cucod) as ""Party"", " & SalesNet & " as ""Net"", " &
+            "case when coalesce(h.sh_approvalflg, 0) = 0 then 'Pending' else 'Closed' end as ""Status"", coalesce(h.sh_billno, '') as ""BillNo"" " &
+            "from quothead h where h.sh_dt >= @f and h.sh_dt < @t and (@bc = '' or h.sh_brcod = @bc) " &
+            "and (@opt = 2 or (@opt = 0) = (coalesce(h.sh_approvalflg, 0) = 0)) order by h.sh_dt, h.sh_id",
+            "f", StmDate(Dtf), "t", StmDate(Dtt).AddDays(1), "bc", Trim(BRCOD), "opt", Opt)
     End Function
 
     ''' <summary>Cancelled Bills (CancelledReport): the sales bills of the period that fsCancelBill flagged 'C'.</summary>

@@ -1,8 +1,8 @@
 Imports DevExpress.Utils
 Namespace allaNia
 ''' <summary>
-''' DC Register Detailed (Inventory > Reports > Sales Reports): the lines of the delivery notes of the period, grouped by document, laid out as its
-''' sibling SalesRegisterNew.
+''' DC Register Detailed (Inventory > Reports > Sales Reports): the lines of the delivery notes of
+''' the period, grouped by document, laid out as its sibling SalesRegisterNew.
 ''' </summary>
 Public Class DCRegDet
     Dim DetdataFn As New ClassPurchaseReportfn

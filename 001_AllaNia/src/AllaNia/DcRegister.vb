@@ -1,8 +1,9 @@
 Imports DevExpress.Utils
 Namespace allaNia
 ''' <summary>
-''' DC Register (Inventory > Reports > Sales Reports): the delivery notes of the period, laid out as its sibling SalesRegisterNew. Enter on a
-''' row shows that document's lines in LedView; Escape goes back to the list.
+''' DC Register (Inventory > Reports > Sales Reports): the delivery notes of the period, laid out as
+''' its sibling SalesRegisterNew. Enter on a row shows that document's lines in LedView; Escape goes
+''' back to the list.
 ''' </summary>
 Public Class DcRegister
     Dim DetdataFn As New ClassPurchaseReportfn

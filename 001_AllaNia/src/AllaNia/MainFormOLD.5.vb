@@ -399,5 +399,23 @@ Partial Public Class MainFormOLD
         n.Show()
     End Sub
 
+    Private Sub Quotation_Register_Click(sender As Object, e As EventArgs) Handles Quotation_Register.Click
+        Dim Newquotationreg As New QTNRegNew
+        Newquotationreg.MdiParent = Me
+        Newquotationreg.Show()
+    End Sub
+
+    Private Sub QuotStatus_Click(sender As Object, e As EventArgs) Handles QuotStatus.Click
+        Dim n As New QuoteStatus()
+        n.MdiParent = Me
+        n.Show()
+    End Sub
+
+    Private Sub Quotation_Register_Detailed_Click(sender As Object, e As EventArgs) Handles Quotation_Register_Detailed.Click
+        Dim n As New QuotDetReg()
+        n.MdiParent = Me
+        n.Show()
+    End Sub
+
 End Class
 End Namespace

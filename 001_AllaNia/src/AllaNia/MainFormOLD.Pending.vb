@@ -148,13 +148,6 @@ Partial Public Class MainFormOLD
         New_Billwise_purchase.Show()
     End Sub
 
-    ' from MainFormOLD.5.vb: QTNRegNew
-    Private Sub Quotation_Register_Click(sender As Object, e As EventArgs) Handles Quotation_Register.Click
-        Dim Newquotationreg As New QTNRegNew
-        Newquotationreg.MdiParent = Me
-        Newquotationreg.Show()
-    End Sub
-
     ' from MainFormOLD.5.vb: AdhocRegNew
     Private Sub Adhoc_Pending_Register_Click(sender As Object, e As EventArgs) Handles Adhoc_Pending_Register.Click
         Dim Nwadhoc As New AdhocRegNew
@@ -190,23 +183,9 @@ Partial Public Class MainFormOLD
         new_gp_cus_frm.Show()
     End Sub
 
-    ' from MainFormOLD.5.vb: QuoteStatus
-    Private Sub QuotStatus_Click(sender As Object, e As EventArgs) Handles QuotStatus.Click
-        Dim n As New QuoteStatus()
-        n.MdiParent = Me
-        n.Show()
-    End Sub
-
     ' from MainFormOLD.5.vb: ProCusMthSales
     Private Sub Productwise_Customerwise_Monthwise_Sales_Click(sender As Object, e As EventArgs) Handles Productwise_Customerwise_Monthwise_Sales.Click
         Dim n As New ProCusMthSales()
-        n.MdiParent = Me
-        n.Show()
-    End Sub
-
-    ' from MainFormOLD.5.vb: QuotDetReg
-    Private Sub Quotation_Register_Detailed_Click(sender As Object, e As EventArgs) Handles Quotation_Register_Detailed.Click
-        Dim n As New QuotDetReg()
         n.MdiParent = Me
         n.Show()
     End Sub

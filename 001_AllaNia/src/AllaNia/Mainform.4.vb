@@ -961,5 +961,36 @@ Partial Public Class Mainform
         form.Show()
     End Sub
 
+    Private Sub SalesReturnRegisterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalesReturnRegisterToolStripMenuItem.Click
+        ' Separate from the accounts sales return register, which opens AcSalesRetRegNew.
+        Dim form As New SalesRetRegisterNew
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    Private Sub SalesReturnDetailedRegisterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalesReturnDetailedRegisterToolStripMenuItem.Click
+        Dim form As New SRetRegDet
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    Private Sub QuotationRegisterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles QuotationRegisterToolStripMenuItem.Click
+        Dim form As New QTNRegNew
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    Private Sub QuotationStatusToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles QuotationStatusToolStripMenuItem.Click
+        Dim form As New QuoteStatus
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    Private Sub ToolStripMenuquotdetreg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuquotdetreg.Click
+        Dim form As New QuotDetReg
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
 End Class
 End Namespace

@@ -648,5 +648,12 @@ Partial Public Class Mainform
         bc.Show()
     End Sub
 
+    Private Sub QtnDetReg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles QtnDetReg.Click
+        Dim q As New QuotDetReg
+
+        q.MdiParent = Me
+        q.Show()
+    End Sub
+
 End Class
 End Namespace

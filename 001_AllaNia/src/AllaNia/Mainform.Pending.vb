@@ -82,21 +82,6 @@ Partial Public Class Mainform
         form.Show()
     End Sub
 
-    ' from Mainform.4.vb: SalesRetRegisterNew
-    Private Sub SalesReturnRegisterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalesReturnRegisterToolStripMenuItem.Click
-        ' Separate from the accounts sales return register, which opens AcSalesRetRegNew.
-        Dim form As New SalesRetRegisterNew
-        form.MdiParent = Me
-        form.Show()
-    End Sub
-
-    ' from Mainform.4.vb: SRetRegDet
-    Private Sub SalesReturnDetailedRegisterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalesReturnDetailedRegisterToolStripMenuItem.Click
-        Dim form As New SRetRegDet
-        form.MdiParent = Me
-        form.Show()
-    End Sub
-
     ' from Mainform.4.vb: deptwisesales
     Private Sub DeptWiseSalesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeptWiseSalesToolStripMenuItem.Click
         ' The variable here is named forms. It holds only this new instance.
@@ -118,27 +103,6 @@ Partial Public Class Mainform
         ' Also opened from SalesmanwiseDetailsToolStripMenuItem_Click. Each click adds another
         ' window.
         Dim form As New SalesmanwiseDetails
-        form.MdiParent = Me
-        form.Show()
-    End Sub
-
-    ' from Mainform.4.vb: QTNRegNew
-    Private Sub QuotationRegisterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles QuotationRegisterToolStripMenuItem.Click
-        Dim form As New QTNRegNew
-        form.MdiParent = Me
-        form.Show()
-    End Sub
-
-    ' from Mainform.4.vb: QuoteStatus
-    Private Sub QuotationStatusToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles QuotationStatusToolStripMenuItem.Click
-        Dim form As New QuoteStatus
-        form.MdiParent = Me
-        form.Show()
-    End Sub
-
-    ' from Mainform.4.vb: QuotDetReg
-    Private Sub ToolStripMenuquotdetreg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuquotdetreg.Click
-        Dim form As New QuotDetReg
         form.MdiParent = Me
         form.Show()
     End Sub
@@ -230,14 +194,6 @@ Partial Public Class Mainform
         Dim m As New Minus
         m.MdiParent = Me
         m.Show()
-    End Sub
-
-    ' from Mainform.5.vb: QuotDetReg
-    Private Sub QtnDetReg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles QtnDetReg.Click
-        Dim q As New QuotDetReg
-
-        q.MdiParent = Me
-        q.Show()
     End Sub
 
     ' from Mainform.5.vb: TypewiseSales

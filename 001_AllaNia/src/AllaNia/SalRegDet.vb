@@ -1,8 +1,8 @@
 Imports DevExpress.Utils
 Namespace allaNia
 ''' <summary>
-''' Billwise Sales (Inventory > Reports > Sales Reports): the lines of the sales bills of the period, grouped by document, laid out as its
-''' sibling SalesRegisterNew.
+''' Billwise Sales (Inventory > Reports > Sales Reports): the lines of the sales bills of the
+''' period, grouped by document, laid out as its sibling SalesRegisterNew.
 ''' </summary>
 Public Class SalRegDet
     Dim DetdataFn As New ClassPurchaseReportfn

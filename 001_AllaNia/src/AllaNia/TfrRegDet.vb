@@ -1,8 +1,8 @@
 Imports DevExpress.Utils
 Namespace allaNia
 ''' <summary>
-''' Transfer Register Detailed (Inventory > Reports > Sales Reports): the lines of the branch transfers of the period, grouped by document, laid out as its
-''' sibling SalesRegisterNew.
+''' Transfer Register Detailed (Inventory > Reports > Sales Reports): the lines of the branch
+''' transfers of the period, grouped by document, laid out as its sibling SalesRegisterNew.
 ''' </summary>
 Public Class TfrRegDet
     Dim DetdataFn As New ClassPurchaseReportfn

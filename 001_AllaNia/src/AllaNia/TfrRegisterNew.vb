@@ -1,8 +1,9 @@
 Imports DevExpress.Utils
 Namespace allaNia
 ''' <summary>
-''' Transfer Register (Inventory > Reports > Sales Reports): the branch transfers of the period, laid out as its sibling SalesRegisterNew. Enter on a
-''' row shows that document's lines in LedView; Escape goes back to the list.
+''' Transfer Register (Inventory > Reports > Sales Reports): the branch transfers of the period,
+''' laid out as its sibling SalesRegisterNew. Enter on a row shows that document's lines in LedView;
+''' Escape goes back to the list.
 ''' </summary>
 Public Class TfrRegisterNew
     Dim DetdataFn As New ClassPurchaseReportfn
