@@ -36,10 +36,12 @@ Partial Public Class DBService
     ''' <summary>
     ''' Runs a batch from the client. Procedure definitions (CREATE/ALTER/DROP PROCEDURE) are not
     ''' run: the work of a procedure is done by the web method that the program calls for it. An
-    ''' EXEC of a procedure that no web method does is refused.
+    ''' EXEC of a procedure that no web method does is refused. Backup's BACKUP DATABASE is a pg_dump
+    ''' of the catalog (BackupCatalog).
     ''' </summary>
     Public Sub Exec(ByVal Wusr As String, ByVal Wpwd As String, ByVal C As String, ByVal S As String)
         If Regex.IsMatch(S, "^\s*(create|alter|drop)\s+proc(edure)?\b", RegexOptions.IgnoreCase) Then Return
+        If Regex.IsMatch(S, "^\s*backup\s+database\b", RegexOptions.IgnoreCase) Then BackupCatalog(S) : Return
         Dim M As Match = Regex.Match(S, "^\s*exec(ute)?\s+(\w+)", RegexOptions.IgnoreCase)
         If M.Success Then Throw New NotSupportedException("Procedure " & M.Groups(2).Value & " is not served by this stand-in")
         Using Cn As NpgsqlConnection = Connect(C)

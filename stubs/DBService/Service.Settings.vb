@@ -1,6 +1,8 @@
 ' Stand-in for the DBService web service: the web methods of the settings screens (Settings,
-' ENTRYPERIOD), of the year-end tools (LedgerClosing, BalanceTransfer) and of the loyalty menu.
+' ENTRYPERIOD), of the year-end tools (LedgerClosing, BalanceTransfer, Closingentrycreation, AcPost,
+' VoucherInit, Backup) and of the loyalty menu.
 Imports System.Globalization
+Imports System.Text.RegularExpressions
 Imports System.Xml
 Imports Npgsql
 
@@ -391,5 +393,241 @@ Partial Public Class DBService
             "coalesce(sum(p_pointamt * p_trn), 0) as ""Balance"" from loyaltymas left join points on p_lmcod = lm_cod and p_dt::date <= @dt " &
             "group by lm_cod, lm_nm, lm_mobile order by lm_nm", "dt", Date.ParseExact(Trim(Dt), "yyyy-MM-dd", CultureInfo.InvariantCulture))
     End Function
+
+    ''' <summary>
+    ''' The closing stock of every branch at the end of Dt (yyyy-MM-dd), valued at the products'
+    ''' purchase rate: each branch's batches now (stomas, those received by Dt) less the movements
+    ''' after Dt (StockMoves), one row a branch with its business unit (lbu_nm), name (lbr_nm) and
+    ''' code (lbr_cod), side t_tc 1 and the value t_lamt. sCons is the inventory catalog.
+    ''' </summary>
+    Public Function fvGetSTOCKPOSTALLBRANCHES(ByVal sCons As String, ByVal Dt As String) As DataSet
+        Dim Cut As Date = StmDate(Dt).AddDays(1)
+        Dim Result As DataSet = Nothing
+        Using Cn As NpgsqlConnection = Connect(StockCon(sCons))
+            For Each Br As DataRow In Fill(Cn, "select br_cod from brmas order by br_cod", "", New Object() {}).Tables(0).Rows
+                Dim Ds As DataSet = Fill(Cn, "with " & StockMoves & ", " &
+                    "st as (select st_cod, sum(coalesce(st_qty, 0)) as qty from stomas where st_brcod = @bc and (st_dt is null or st_dt < @c) group by st_cod), " &
+                    "m as (select cod, sum(rct + othrct - iss - othiss) as aft from mv where dt >= @c group by cod) " &
+                    "select coalesce(max(u.bu_nm), '') as lbu_nm, max(b.br_nm) as lbr_nm, max(b.br_cod) as lbr_cod, '1' as t_tc, 'Closing Stock' as t_lgnm, " &
+                    "'Closing Stock ' || max(b.br_nm) as t_ldes, coalesce((select sum((coalesce(st.qty, 0) - coalesce(m.aft, 0)) / coalesce(nullif(p.pm_un, 0), 1) * coalesce(p.pm_prt, 0)) " &
+                    "from promas p left join st on st.st_cod = p.pm_cod left join m on m.cod = p.pm_cod where st.st_cod is not null or m.cod is not null), 0) as t_lamt " &
+                    "from brmas b left join bunit u on u.bu_cod = b.br_bunit where b.br_cod = @bc",
+                    "", New Object() {"bc", UCase(Trim(CStr(Br("br_cod")))), "c", Cut})
+                If Result Is Nothing Then Result = Ds Else Result.Tables(0).Merge(Ds.Tables(0))
+            Next
+        End Using
+        Return Result
+    End Function
+
+    ''' <summary>
+    ''' Keeps the closing stock of each branch on DT (the rows of fvGetSTOCKPOSTALLBRANCHES, as
+    ''' DataTable.WriteXml) in clval, in place of the values of that day; "1" when kept.
+    ''' </summary>
+    Public Function fbAdd_CLVALall(ByVal Xs As String, ByVal DT As String, ByVal sCons As String) As String
+        Try
+            Dim Day As Date = StmDate(DT)
+            Using Cn As NpgsqlConnection = Connect(sCons)
+                Using Tr As NpgsqlTransaction = Cn.BeginTransaction()
+                    Run(Cn, "delete from clval where cl_dt = @dt", "dt", Day)
+                    For Each R As XmlData In SalesRows(Xs)
+                        Run(Cn, "insert into clval (cl_brcod, cl_brid, cl_dt, cl_amt) select br_cod, br_id, @dt, @amt from brmas where br_cod = @bc",
+                            "dt", Day, "amt", R.Num("t_lamt"), "bc", R.Text("lbr_cod"))
+                    Next
+                    Tr.Commit()
+                End Using
+            End Using
+            Return "1"
+        Catch ex As Exception
+            Console.Error.WriteLine("fbAdd_CLVALall: " & ex.Message)
+            Return ex.Message
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' Closing Entry Creation (the work of the procedure behind Closingcreation): in each branch the
+    ''' balances up to Dt (yyyy/MM/dd) of the income and expenditure accounts (groups of type 2 and 3)
+    ''' and of the opening stock account (SY_OPCODE) go to the P &amp; L account (SY_PNLCODE), and the
+    ''' closing stock kept in clval for Dt is debited to the closing stock account (SY_CLCODE) and
+    ''' credited to P &amp; L: one closing voucher 'CE' a branch dated Dt, in place of earlier ones of
+    ''' that day. "1" when done, else the message the screen shows.
+    ''' </summary>
+    Public Function Closingcreation(ByVal Scon As String, ByVal Dt As String, ByVal wusr As String, ByVal wpwd As String) As String
+        Try
+            Dim Cut As Date = StmDate(Dt)
+            Using Cn As NpgsqlConnection = Connect(Scon)
+                Dim Sy As DataRow = Fill(Cn, "select coalesce(sy_opcode, '') as op, coalesce(sy_clcode, '') as cl, coalesce(sy_pnlcode, '') as pnl from sysc limit 1",
+                    "", New Object() {}).Tables(0).Rows(0)
+                Dim Ids As New Dictionary(Of String, Object)
+                For Each K As String In New String() {"op", "cl", "pnl"}
+                    Ids(K) = Scalar(Cn, "select ac_id from acmas where ac_cod = @cod", "cod", Trim(CStr(Sy(K))))
+                    If Ids(K) Is Nothing Then Return "Account " & Trim(CStr(Sy(K))) & " not found"
+                Next
+                Dim Pnl As String = Trim(CStr(Sy("pnl")))
+                Using Tr As NpgsqlTransaction = Cn.BeginTransaction()
+                    Run(Cn, "delete from ledger where le_vtyp = 'CE' and le_dt::date = @dt", "dt", Cut)
+                    Dim Bal As DataTable = Fill(Cn, "select le_bc, max(le_brid) as le_brid, a.ac_cod, max(a.ac_id) as ac_id, sum(le_amt * le_trn) as bal " &
+                        "from ledger join acmas a on a.ac_id = le_acid left join groupmas g on g.gr_cod = a.ac_gc " &
+                        "where le_dt::date <= @dt and a.ac_cod <> @pnl and (g.gr_typ in (2, 3) or a.ac_cod = @op) " &
+                        "group by le_bc, a.ac_cod having abs(sum(le_amt * le_trn)) > 0.0001 order by le_bc, a.ac_cod",
+                        "", New Object() {"dt", Cut, "pnl", Pnl, "op", Trim(CStr(Sy("op")))}).Tables(0)
+                    Dim Stock As DataTable = Fill(Cn, "select cl_brcod as le_bc, cl_brid as le_brid, cl_amt from clval where cl_dt = @dt and abs(coalesce(cl_amt, 0)) > 0.0001",
+                        "", New Object() {"dt", Cut}).Tables(0)
+                    Dim Brs As New SortedDictionary(Of String, Object)
+                    For Each T As DataTable In New DataTable() {Bal, Stock}
+                        For Each R As DataRow In T.Rows
+                            Brs(RnullText(R("le_bc"))) = R("le_brid")
+                        Next
+                    Next
+                    Dim Rn As String = "CL-" & Cut.ToString("yyyy")
+                    For Each Br As KeyValuePair(Of String, Object) In Brs
+                        Dim Vn As Double = CDbl(Scalar(Cn, "select coalesce(max(le_vn), 0) + 1 from ledger where le_vtyp = 'CE'"))
+                        Dim Sn As Integer = 0
+                        Dim ToPnl As Double = 0
+                        For Each R As DataRow In Bal.Select("le_bc = '" & Br.Key.Replace("'", "''") & "'")
+                            Dim B As Double = CDbl(R("bal"))
+                            Sn += 1
+                            AddLedger(Cn, "CE", Vn, Sn, Cut, CStr(R("ac_cod")), R("ac_id"), If(B > 0, "2", "1"), Math.Abs(B), Rn, "", Cut, Nothing, "", Nothing, "", "", Nothing, Br.Key, Br.Value, "", Pnl, Ids("pnl"))
+                            ToPnl += B
+                        Next
+                        For Each R As DataRow In Stock.Select("le_bc = '" & Br.Key.Replace("'", "''") & "'")
+                            Sn += 1
+                            AddLedger(Cn, "CE", Vn, Sn, Cut, Trim(CStr(Sy("cl"))), Ids("cl"), "1", CDbl(R("cl_amt")), Rn, "", Cut, Nothing, "", Nothing, "", "", Nothing, Br.Key, Br.Value, "", Pnl, Ids("pnl"))
+                            ToPnl -= CDbl(R("cl_amt"))
+                        Next
+                        If Math.Abs(ToPnl) > 0.0001 Then
+                            AddLedger(Cn, "CE", Vn, Sn + 1, Cut, Pnl, Ids("pnl"), If(ToPnl > 0, "1", "2"), Math.Abs(ToPnl), Rn, "", Cut, Nothing, "", Nothing, "", "", Nothing, Br.Key, Br.Value, "", "", Nothing)
+                        End If
+                    Next
+                    Tr.Commit()
+                End Using
+            End Using
+            Return "1"
+        Catch ex As Exception
+            Console.Error.WriteLine("Closingcreation: " & ex.Message)
+            Return ex.Message
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' The sales bills of branch Brcod from Dt (yyyy-MM-dd) to Dtt (yyyy/MM/dd) that the ledger
+    ''' does not hold yet (no sales voucher '02' of that bill number in the branch), as DataSet XML
+    ''' (Table rows of SH_NO, SH_DT, AC_COD, TC, AMT): debited, the bill's payments by account
+    ''' (credit), or its party (else sysc's cash account) for the net when it has none; credited, the
+    ''' sales value of its lines by the products' sales accounts.
+    ''' </summary>
+    Public Function fvGetCASHSALESACPOST(ByVal sCons As String, ByVal Dt As String, ByVal Dtt As String, ByVal Brcod As String) As String
+        Dim Ds As DataSet = GetDataSet(sCons, "with b as (select sh_id, sh_no, sh_dt, sh_cucod, coalesce(sh_amt, 0) - coalesce(sh_disamt, 0) + coalesce(sh_tax, 0) + " &
+            "coalesce(sh_cess, 0) + coalesce(sh_coi, 0) as net from salhead h where sh_brcod = @bc and sh_dt::date between @f and @t and coalesce(sh_typ, 0) = 0 " &
+            "and coalesce(sh_flg, '') <> 'C' and not exists (select 1 from ledger where le_vtyp = '02' and le_rn = h.sh_no and le_bc = h.sh_brcod)) " &
+            "select sh_no as ""SH_NO"", sh_dt as ""SH_DT"", cr_cod as ""AC_COD"", '1' as ""TC"", sum(cr_amt) as ""AMT"" from b join credit on cr_shid = sh_id " &
+            "group by sh_no, sh_dt, cr_cod " &
+            "union all select sh_no, sh_dt, coalesce(nullif(sh_cucod, ''), (select sy_ca from sysc limit 1)), '1', net from b " &
+            "where not exists (select 1 from credit where cr_shid = sh_id) " &
+            "union all select sh_no, sh_dt, coalesce(pm_saaccod, ''), '2', sum(coalesce(sd_amt, 0) - coalesce(sd_disamt, 0) + coalesce(sd_taxamt, 0)) " &
+            "from b join saldet on sd_shid = sh_id left join promas on pm_id = sd_pmid group by sh_no, sh_dt, pm_saaccod order by 1, 4",
+            "bc", UCase(Trim(Brcod)), "f", StmDate(Dt), "t", StmDate(Dtt))
+        Return Ds.GetXml()
+    End Function
+
+    ''' <summary>
+    ''' A/c Posting POS: posts each bill of Xs (the rows of fvGetCASHSALESACPOST) that the ledger
+    ''' still lacks as its sales voucher '02' in branch brcod, the credits first, with COI taking up
+    ''' what is left between the two sides; "Over" when done, else the message.
+    ''' </summary>
+    Public Function fbAddACPOSTINGPOS(ByVal Dtf As String, ByVal Dtt As String, ByVal brcod As String, ByVal Xs As String, ByVal Sc As String) As String
+        Try
+            Dim Bills As New Dictionary(Of String, List(Of XmlData))
+            For Each R As XmlData In SalesRows(Xs)
+                If Not Bills.ContainsKey(R.Text("SH_NO")) Then Bills(R.Text("SH_NO")) = New List(Of XmlData)
+                Bills(R.Text("SH_NO")).Add(R)
+            Next
+            Using Cn As NpgsqlConnection = Connect(Sc)
+                Using Tr As NpgsqlTransaction = Cn.BeginTransaction()
+                    Dim Bc As String = UCase(Trim(brcod))
+                    Dim Brid As Object = Scalar(Cn, "select br_id from brmas where br_cod = @bc", "bc", Bc)
+                    For Each Bill As KeyValuePair(Of String, List(Of XmlData)) In Bills
+                        If Scalar(Cn, "select 1 from ledger where le_vtyp = '02' and le_rn = @no and le_bc = @bc limit 1", "no", Bill.Key, "bc", Bc) IsNot Nothing Then Continue For
+                        Dim Bdt As Date = XmlConvert.ToDateTime(Bill.Value(0).Text("SH_DT"), XmlDateTimeSerializationMode.Unspecified).Date
+                        Dim Vn As Double = CDbl(Scalar(Cn, "select coalesce(max(le_vn), 0) + 1 from ledger where le_vtyp = '02'"))
+                        Dim Sn As Integer = 0
+                        Dim Diff As Double = 0
+                        Dim Opc As String = ""
+                        Dim Drc As String = ""
+                        For Each R As XmlData In Bill.Value
+                            If R.Text("TC") = "1" AndAlso Drc = "" Then Drc = R.Text("AC_COD")
+                            If R.Text("TC") = "2" AndAlso Opc = "" Then Opc = R.Text("AC_COD")
+                        Next
+                        For Each Side As String In New String() {"2", "1"}
+                            For Each R As XmlData In Bill.Value
+                                If R.Text("TC") <> Side OrElse R.Num("AMT") = 0 Then Continue For
+                                Sn += 1
+                                Dim Other As String = If(Side = "2", Drc, Opc)
+                                AddLedger(Cn, "02", Vn, Sn, Bdt, R.Text("AC_COD"), SalesAcid(Cn, R.Text("AC_COD")), Side, R.Num("AMT"), Bill.Key, "", Bdt, Nothing, "", Nothing, "", "", Nothing,
+                                    Bc, Brid, "", Other, SalesAcid(Cn, Other))
+                                Diff += If(Side = "1", R.Num("AMT"), -R.Num("AMT"))
+                            Next
+                        Next
+                        If Math.Abs(Diff) > 0.0000001 Then
+                            AddLedger(Cn, "02", Vn, Sn + 1, Bdt, "COI", SalesAcid(Cn, "COI"), "2", Diff, Bill.Key, "", Bdt, Nothing, "", Nothing, "", "", Nothing, Bc, Brid, "", Drc, SalesAcid(Cn, Drc))
+                        End If
+                    Next
+                    Tr.Commit()
+                End Using
+            End Using
+            Return "Over"
+        Catch ex As Exception
+            Console.Error.WriteLine("fbAddACPOSTINGPOS: " & ex.Message)
+            Return ex.Message
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' Document No Initialisation: sets the document numbers of each branch row of Ts (VoucherInit's
+    ''' grid as DataTable.WriteXml: CBR_COD and the CBR_ counters the Branch Master keeps) in brmas;
+    ''' "1" when saved, else the message the screen shows.
+    ''' </summary>
+    Public Function FsUpdateInitDocno(ByVal Ts As String, ByVal sc As String) As String
+        Try
+            Dim Nums() As String = {"dcno", "cash", "sretno", "export", "quot", "tfrno", "grn", "dbnt", "crnt", "adjno", "prv"}
+            Using Cn As NpgsqlConnection = Connect(sc)
+                Using Tr As NpgsqlTransaction = Cn.BeginTransaction()
+                    For Each R As XmlData In SalesRows(Ts)
+                        Dim Pars As New List(Of Object)({"cod", R.Text("CBR_COD")})
+                        For Each C As String In Nums
+                            Pars.Add(C) : Pars.Add(R.Num("CBR_" & C))
+                        Next
+                        If Run(Cn, "update brmas set " & String.Join(", ", Nums.Select(Function(C) "br_" & C & " = @" & C)) & " where br_cod = @cod", Pars.ToArray()) = 0 Then
+                            Return "Branch " & R.Text("CBR_COD") & " not found"
+                        End If
+                    Next
+                    Tr.Commit()
+                End Using
+            End Using
+            Return "1"
+        Catch ex As Exception
+            Console.Error.WriteLine("FsUpdateInitDocno: " & ex.Message)
+            Return ex.Message
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' Backup's BACKUP DATABASE name TO DISK = 'file' (sent through Exec): the stand-in dumps that
+    ''' catalog with pg_dump into the file (backslashes read as slashes).
+    ''' </summary>
+    Private Sub BackupCatalog(ByVal Sql As String)
+        Dim M As Match = Regex.Match(Sql, "^\s*backup\s+database\s+\[?(\w+)\]?\s+to\s+disk\s*=\s*N?'([^']+)'", RegexOptions.IgnoreCase)
+        If Not M.Success Then Throw New NotSupportedException("Backup: " & Sql)
+        Dim Psi As New Diagnostics.ProcessStartInfo("pg_dump")
+        For Each A As String In New String() {"-h", If(Environment.GetEnvironmentVariable("ALLANIA_PGHOST"), "127.0.0.1"), "-p", If(Environment.GetEnvironmentVariable("ALLANIA_PGPORT"), "5433"),
+                "-U", If(Environment.GetEnvironmentVariable("ALLANIA_PGUSER"), "allania"), "-f", M.Groups(2).Value.Replace("\"c, "/"c), M.Groups(1).Value.ToLowerInvariant()}
+            Psi.ArgumentList.Add(A)
+        Next
+        Psi.RedirectStandardError = True
+        Using P As Diagnostics.Process = Diagnostics.Process.Start(Psi)
+            Dim Err As String = P.StandardError.ReadToEnd()
+            P.WaitForExit()
+            If P.ExitCode <> 0 Then Throw New IO.IOException("Backup of " & M.Groups(1).Value & " failed: " & Err)
+        End Using
+    End Sub
 End Class
 End Namespace

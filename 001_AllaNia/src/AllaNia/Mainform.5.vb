@@ -648,5 +648,17 @@ Partial Public Class Mainform
         bc.Show()
     End Sub
 
+    Private Sub DocumentNoInitilizationToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DocumentNoInitilizationToolStripMenuItem.Click
+        Dim p As New VoucherInit
+        p.MdiParent = Me
+        p.Show()
+    End Sub
+
+    Private Sub BackupToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BackupToolStripMenuItem.Click
+        Dim frm1 As New Backup
+        frm1.MdiParent = Me
+        frm1.Show()
+    End Sub
+
 End Class
 End Namespace

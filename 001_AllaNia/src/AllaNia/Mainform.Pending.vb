@@ -329,13 +329,6 @@ Partial Public Class Mainform
         p.Show()
     End Sub
 
-    ' from Mainform.5.vb: VoucherInit
-    Private Sub DocumentNoInitilizationToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DocumentNoInitilizationToolStripMenuItem.Click
-        Dim p As New VoucherInit
-        p.MdiParent = Me
-        p.Show()
-    End Sub
-
     ' from Mainform.5.vb: SalesOrderRegister
     Private Sub salesordrpt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles salesordrpt.Click
         Dim s As New SalesOrderRegister
@@ -353,13 +346,6 @@ Partial Public Class Mainform
     ' from Mainform.5.vb: PoAnalysis
     Private Sub ConsolidatedPOToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ConsolidatedPOToolStripMenuItem.Click
         Dim frm1 As PoAnalysis = New PoAnalysis()
-        frm1.MdiParent = Me
-        frm1.Show()
-    End Sub
-
-    ' from Mainform.5.vb: Backup
-    Private Sub BackupToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BackupToolStripMenuItem.Click
-        Dim frm1 As New Backup
         frm1.MdiParent = Me
         frm1.Show()
     End Sub
