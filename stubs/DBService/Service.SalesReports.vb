@@ -164,5 +164,101 @@ Partial Public Class DBService
             "from dcsalhead h where h.sh_dt >= @f and h.sh_dt < @t and (@bc = '' or h.sh_brcod = @bc) and coalesce(h.sh_conflg, 0) = 0 order by h.sh_dt, h.sh_id",
             "f", StmDate(Dtfr), "t", StmDate(Dtto).AddDays(1), "bc", Trim(Brcod))
     End Function
+
+    ' The sales lines of the period and branch with their bill and product (h, d, p), for the analysis reports below.
+    Private Const SalesLines As String = "from salhead h join saldet d on d.sd_shid = h.sh_id left join promas p on p.pm_id = d.sd_pmid " &
+        "where h.sh_dt >= @f and h.sh_dt < @t and (@bc = '' or h.sh_brcod = @bc) "
+    Private Const LineSums As String = "sum(d.sd_qty / coalesce(nullif(d.sd_un, 0), 1)) as ""Qty"", sum(" & LineValue & ") as ""Sales"", sum(" & LineCost & ") as ""Cost"", " &
+        "sum(" & LineValue & " - " & LineCost & ") as ""Profit"""
+
+    ''' <summary>Type Wise Sales Register: the bills by rate type (Retail, Wholesale, Contract) and date.</summary>
+    Public Function fvGetTypewiseSales(ByVal Scon As String, ByVal Dtfr As String, ByVal Dtto As String, ByVal Brcod As String, ByVal Wsname As String, ByVal WsPwd As String) As DataSet
+        Return GetDataSet(SalesCon(Scon), "select case coalesce(h.sh_ratetyp, 0) when 1 then 'Wholesale' when 2 then 'Contract' else 'Retail' end as ""Type"", " &
+            "h.sh_no as ""BillNo"", to_char(h.sh_dt, 'DD/MM/YYYY') as ""Date"", coalesce(nullif(h.sh_name, ''), h.sh_cucod) as ""Party"", coalesce(h.sh_amt, 0) as ""Amount"", " &
+            "coalesce(h.sh_disamt, 0) as ""Discount"", coalesce(h.sh_tax, 0) + coalesce(h.sh_cess, 0) as ""Tax"", " & SalesNet & " as ""Net"" " & SalesBills &
+            "order by coalesce(h.sh_ratetyp, 0), h.sh_dt, h.sh_id",
+            "f", StmDate(Dtfr), "t", StmDate(Dtto).AddDays(1), "bc", Trim(Brcod))
+    End Function
+
+    ''' <summary>Product Wise Customer Wise Month Wise Sales: quantity and value per product, customer and month.</summary>
+    Public Function fvGetProCusMthsales(ByVal Scon As String, ByVal Dtfr As String, ByVal Dtto As String, ByVal Brcod As String, ByVal Wusr As String, ByVal wpwd As String) As DataSet
+        Return GetDataSet(SalesCon(Scon), "select d.sd_pn as ""Product"", coalesce(max(nullif(h.sh_name, '')), h.sh_cucod) as ""Customer"", " &
+            "to_char(date_trunc('month', h.sh_dt), 'Mon-YYYY') as ""Month"", sum(d.sd_qty / coalesce(nullif(d.sd_un, 0), 1)) as ""Qty"", sum(" & LineValue & ") as ""Amount"" " &
+            SalesLines & "group by d.sd_pn, h.sh_cucod, date_trunc('month', h.sh_dt) order by d.sd_pn, 2, date_trunc('month', h.sh_dt)",
+            "f", StmDate(Dtfr), "t", StmDate(Dtto).AddDays(1), "bc", Trim(Brcod))
+    End Function
+
+    ''' <summary>Sales Summary: per rep of branch BRCOD, the bills of the period and their totals.</summary>
+    Public Function fvGetSalesSummary(ByVal sConnStr As String, ByVal FromDt As String, ByVal ToDt As String, ByVal BRCOD As String) As DataSet
+        Return GetDataSet(sConnStr, "select coalesce(h.sh_rc, '') as ""Code"", coalesce(max(r.rm_nm), '') as ""SalesMan"", count(*) as ""Bills"", sum(coalesce(h.sh_amt, 0)) as ""Amount"", " &
+            "sum(coalesce(h.sh_disamt, 0)) as ""Discount"", sum(coalesce(h.sh_tax, 0) + coalesce(h.sh_cess, 0)) as ""Tax"", sum(" & SalesNet & ") as ""Net"" " &
+            "from salhead h left join repmas r on r.rm_cod = h.sh_rc where h.sh_dt >= @f and h.sh_dt < @t and (@bc = '' or h.sh_brcod = @bc) " &
+            "group by coalesce(h.sh_rc, '') order by 1",
+            "f", StmDate(FromDt), "t", StmDate(ToDt).AddDays(1), "bc", Trim(BRCOD))
+    End Function
+
+    ''' <summary>Sales Man Wise Sales: per rep (RepList, "" every rep) and ticked company, group or sub group (Opt, List), the sales.</summary>
+    Public Function fvGetSalesManwiseDetail(ByVal Scon As String, ByVal Dtfr As String, ByVal Dtto As String, ByVal Opt As String, ByVal RepList As String, ByVal List As String, ByVal Brcod As String) As DataSet
+        Dim L() As String = StockListOf(Opt)
+        Return GetDataSet(SalesCon(Scon), "select coalesce(max(r.rm_nm), h.sh_rc) as ""SalesMan"", coalesce(max(g." & L(2) & "), p." & L(3) & ") as ""Name"", " & LineSums & " " &
+            "from salhead h join saldet d on d.sd_shid = h.sh_id join promas p on p.pm_id = d.sd_pmid left join " & L(0) & " g on g." & L(1) & " = p." & L(3) & " " &
+            "left join repmas r on r.rm_cod = h.sh_rc where h.sh_dt >= @f and h.sh_dt < @t and (@bc = '' or h.sh_brcod = @bc) and (@rc = '' or h.sh_rc = @rc) " &
+            "and upper(p." & L(3) & "::text) = any(@codes) group by h.sh_rc, p." & L(3) & " order by 1, 2",
+            "f", StmDate(Dtfr), "t", StmDate(Dtto).AddDays(1), "bc", Trim(Brcod), "rc", Trim(RepList), "codes", StockListCodes(List))
+    End Function
+
+    ''' <summary>Dept. Wise Sales: the products sold per department (pm_dept; dept "" every one).</summary>
+    Public Function fvGetDeptSalesdet(ByVal Scon As String, ByVal brcod As String, ByVal dtf As String, ByVal dtt As String, ByVal dept As String, ByVal Wsname As String, ByVal Wspwd As String) As DataSet
+        Return GetDataSet(SalesCon(Scon), "select coalesce(p.pm_dept, '') as ""Dept"", d.sd_pn as ""Product"", " & LineSums & " " & SalesLines &
+            "and (@dept = '' or p.pm_dept = @dept) group by coalesce(p.pm_dept, ''), d.sd_pn order by 1, 2",
+            "f", StmDate(dtf), "t", StmDate(dtt).AddDays(1), "bc", Trim(brcod), "dept", Trim(dept))
+    End Function
+
+    ''' <summary>Customer Wise GP: sales, cost and profit per customer.</summary>
+    Public Function fvGetCUSWISEGP(ByVal Scon As String, ByVal Dtfr As String, ByVal Dtto As String, ByVal Brcod As String, ByVal wusr As String, ByVal wpwd As String) As DataSet
+        Return GetDataSet(SalesCon(Scon), "select coalesce(h.sh_cucod, '') as ""Code"", coalesce(max(nullif(h.sh_name, '')), h.sh_cucod) as ""Customer"", " & LineSums & " " & SalesLines &
+            "group by coalesce(h.sh_cucod, '') order by 2",
+            "f", StmDate(Dtfr), "t", StmDate(Dtto).AddDays(1), "bc", Trim(Brcod))
+    End Function
+
+    ''' <summary>Customer Wise GP of one customer (cucod): sales, cost and profit per product.</summary>
+    Public Function fvGetCUSPROWISEGP(ByVal Scon As String, ByVal Dtfr As String, ByVal Dtto As String, ByVal Brcod As String, ByVal cucod As String, ByVal wusr As String, ByVal wpwd As String) As DataSet
+        Return GetDataSet(SalesCon(Scon), "select d.sd_pn as ""Product"", " & LineSums & " " & SalesLines &
+            "and coalesce(h.sh_cucod, '') = @cu group by d.sd_pn order by 1",
+            "f", StmDate(Dtfr), "t", StmDate(Dtto).AddDays(1), "bc", Trim(Brcod), "cu", Trim(cucod))
+    End Function
+
+    ''' <summary>Product Wise GP: sales, cost and profit per product.</summary>
+    Public Function fvGetProGp(ByVal Scon As String, ByVal Dtfr As String, ByVal Dtto As String, ByVal Brcod As String, ByVal Opt As Integer, ByVal wusr As String, ByVal wpwd As String) As DataSet
+        Return GetDataSet(SalesCon(Scon), "select coalesce(d.sd_pc, '') as ""Code"", d.sd_pn as ""Product"", " & LineSums & " " & SalesLines &
+            "group by coalesce(d.sd_pc, ''), d.sd_pn order by 2",
+            "f", StmDate(Dtfr), "t", StmDate(Dtto).AddDays(1), "bc", Trim(Brcod))
+    End Function
+
+    ''' <summary>
+    ''' Sales Flash: the sales of the period of customer cucod and rep ("" every one), summed by Key
+    ''' (the day, month, product or bill) under the column Name.
+    ''' </summary>
+    Private Function Flash(ByVal Scon As String, ByVal Dtfr As String, ByVal Dtto As String, ByVal Brcod As String, ByVal cucod As String, ByVal rep As String, ByVal Name As String, ByVal Key As String, ByVal Sort As String) As DataSet
+        Return GetDataSet(SalesCon(Scon), "select " & Key & " as """ & Name & """, count(distinct h.sh_id) as ""Bills"", " & LineSums & " " & SalesLines &
+            "and (@cu = '' or h.sh_cucod = @cu) and (@rc = '' or h.sh_rc = @rc) group by " & Key & " order by min(" & Sort & ")",
+            "f", StmDate(Dtfr), "t", StmDate(Dtto).AddDays(1), "bc", Trim(Brcod), "cu", Trim(cucod), "rc", Trim(rep))
+    End Function
+
+    Public Function fvGetFLASHDATE(ByVal Scon As String, ByVal Dtfr As String, ByVal Dtto As String, ByVal Brcod As String, ByVal Opt As Integer, ByVal Code As String, ByVal cucod As String, ByVal sup As String, ByVal rep As String, ByVal Wusr As String, ByVal wpwd As String) As DataSet
+        Return Flash(Scon, Dtfr, Dtto, Brcod, cucod, rep, "Date", "to_char(h.sh_dt, 'DD/MM/YYYY')", "h.sh_dt")
+    End Function
+
+    Public Function fvGetFLASHMONTH(ByVal Scon As String, ByVal Dtfr As String, ByVal Dtto As String, ByVal Brcod As String, ByVal Opt As Integer, ByVal Code As String, ByVal Cucod As String, ByVal Sup As String, ByVal Rep As String, ByVal Wusr As String, ByVal wpwd As String) As DataSet
+        Return Flash(Scon, Dtfr, Dtto, Brcod, Cucod, Rep, "Month", "to_char(h.sh_dt, 'Mon-YYYY')", "h.sh_dt")
+    End Function
+
+    Public Function fvGetFLASHPROD(ByVal Scon As String, ByVal Dtfr As String, ByVal Dtto As String, ByVal Brcod As String, ByVal Opt As Integer, ByVal Code As String, ByVal Cucod As String, ByVal Sup As String, ByVal Rep As String, ByVal Wusr As String, ByVal wpwd As String) As DataSet
+        Return Flash(Scon, Dtfr, Dtto, Brcod, Cucod, Rep, "Product", "d.sd_pn", "d.sd_pn")
+    End Function
+
+    Public Function fvGetFLASHINV(ByVal Scon As String, ByVal Dtfr As String, ByVal Dtto As String, ByVal Brcod As String, ByVal Opt As Integer, ByVal Code As String, ByVal sup As String, ByVal cucod As String, ByVal rep As String, ByVal Wusr As String, ByVal wpwd As String) As DataSet
+        Return Flash(Scon, Dtfr, Dtto, Brcod, cucod, rep, "BillNo", "h.sh_no", "h.sh_id")
+    End Function
 End Class
 End Namespace

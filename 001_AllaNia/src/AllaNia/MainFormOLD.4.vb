@@ -543,5 +543,11 @@ Partial Public Class MainFormOLD
         M.Show()
     End Sub
 
+    Private Sub SalesSummaryToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalesSummaryToolStripMenuItem.Click
+        Dim M As New Salesmanwise
+        M.MdiParent = Me
+        M.Show()
+    End Sub
+
 End Class
 End Namespace

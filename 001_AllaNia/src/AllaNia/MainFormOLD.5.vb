@@ -375,5 +375,11 @@ Partial Public Class MainFormOLD
         new_barcode_print.Show()
     End Sub
 
+    Private Sub Productwise_Customerwise_Monthwise_Sales_Click(sender As Object, e As EventArgs) Handles Productwise_Customerwise_Monthwise_Sales.Click
+        Dim n As New ProCusMthSales()
+        n.MdiParent = Me
+        n.Show()
+    End Sub
+
 End Class
 End Namespace

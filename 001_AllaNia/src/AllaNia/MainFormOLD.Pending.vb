@@ -134,13 +134,6 @@ Partial Public Class MainFormOLD
         End If
     End Sub
 
-    ' from MainFormOLD.4.vb: Salesmanwise
-    Private Sub SalesSummaryToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalesSummaryToolStripMenuItem.Click
-        Dim M As New Salesmanwise
-        M.MdiParent = Me
-        M.Show()
-    End Sub
-
     ' from MainFormOLD.4.vb: SalRegDet
     Private Sub BillWiseSalesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BillWiseSalesToolStripMenuItem.Click
         Dim M As New SalRegDet
@@ -214,13 +207,6 @@ Partial Public Class MainFormOLD
     ' from MainFormOLD.5.vb: DcRegister
     Private Sub dcreg_Click(sender As Object, e As EventArgs) Handles dcreg.Click
         Dim n As New DcRegister()
-        n.MdiParent = Me
-        n.Show()
-    End Sub
-
-    ' from MainFormOLD.5.vb: ProCusMthSales
-    Private Sub Productwise_Customerwise_Monthwise_Sales_Click(sender As Object, e As EventArgs) Handles Productwise_Customerwise_Monthwise_Sales.Click
-        Dim n As New ProCusMthSales()
         n.MdiParent = Me
         n.Show()
     End Sub

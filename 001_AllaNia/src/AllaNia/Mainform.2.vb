@@ -349,6 +349,13 @@ Partial Public Class Mainform
         Lobj.Focus()
     End Sub
 
+    Private Sub StatusBarToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Dim Lobj As New Salesmanwise
+        Lobj.MdiParent = Me
+        Lobj.Show()
+
+    End Sub
+
 End Class
 
 End Namespace

@@ -926,5 +926,32 @@ Partial Public Class Mainform
         form.Show()
     End Sub
 
+    Private Sub DeptWiseSalesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeptWiseSalesToolStripMenuItem.Click
+        ' The variable here is named forms. It holds only this new instance.
+        Dim forms As New deptwisesales
+        forms.MdiParent = Me
+        forms.Show()
+    End Sub
+
+    Private Sub SalesSummaryToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalesSummaryToolStripMenuItem.Click
+        ' The sales summary menu opens salesmanwise. SalesManWiseSales opens SalesmanwiseDetails.
+        Dim form As New salesmanwise
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    Private Sub ProductwiseCustomerwiseMonthwisesales_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProductwiseCustomerwiseMonthwisesales.Click
+        Dim form As New ProCusMthSales
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    Private Sub ProductWiseGPToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProductWiseGPToolStripMenuItem.Click
+        ' Product-wise GP opens GPProdNew.
+        Dim form As New GPProdNew
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
 End Class
 End Namespace

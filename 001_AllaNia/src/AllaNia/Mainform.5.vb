@@ -648,5 +648,11 @@ Partial Public Class Mainform
         bc.Show()
     End Sub
 
+    Private Sub TypewiseSalesReg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TypewiseSalesReg.Click
+        Dim X1 As New TypewiseSales
+        X1.MdiParent = Me
+        X1.Show()
+    End Sub
+
 End Class
 End Namespace

@@ -5,14 +5,6 @@ Namespace allaNia
 Partial Public Class Mainform
     Inherits System.Windows.Forms.Form
 
-    ' from Mainform.2.vb: Salesmanwise
-    Private Sub StatusBarToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Dim Lobj As New Salesmanwise
-        Lobj.MdiParent = Me
-        Lobj.Show()
-
-    End Sub
-
     ' from Mainform.2.vb: PurchaseRegNew
     Private Sub PurchaseRegisterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
@@ -105,14 +97,6 @@ Partial Public Class Mainform
         form.Show()
     End Sub
 
-    ' from Mainform.4.vb: deptwisesales
-    Private Sub DeptWiseSalesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeptWiseSalesToolStripMenuItem.Click
-        ' The variable here is named forms. It holds only this new instance.
-        Dim forms As New deptwisesales
-        forms.MdiParent = Me
-        forms.Show()
-    End Sub
-
     ' from Mainform.4.vb: DcRegister
     Private Sub DCRegisterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DCRegisterToolStripMenuItem.Click
         Dim form As New DcRegister
@@ -126,14 +110,6 @@ Partial Public Class Mainform
         form.MdiParent = Me
         form.Show()
 
-    End Sub
-
-    ' from Mainform.4.vb: salesmanwise
-    Private Sub SalesSummaryToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalesSummaryToolStripMenuItem.Click
-        ' The sales summary menu opens salesmanwise. SalesManWiseSales opens SalesmanwiseDetails.
-        Dim form As New salesmanwise
-        form.MdiParent = Me
-        form.Show()
     End Sub
 
     ' from Mainform.4.vb: SalesmanwiseDetails
@@ -190,13 +166,6 @@ Partial Public Class Mainform
         form.Show()
     End Sub
 
-    ' from Mainform.4.vb: ProCusMthSales
-    Private Sub ProductwiseCustomerwiseMonthwisesales_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProductwiseCustomerwiseMonthwisesales.Click
-        Dim form As New ProCusMthSales
-        form.MdiParent = Me
-        form.Show()
-    End Sub
-
     ' from Mainform.4.vb: PurchaseRegNew
     Private Sub PurchaseRegisterToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PurchaseRegisterToolStripMenuItem.Click
         ' The purchase register in the purchase menu opens PurchaseRegNew. The accounts purchase
@@ -223,14 +192,6 @@ Partial Public Class Mainform
     ' from Mainform.4.vb: UPDStocklist
     Private Sub UpdatedPDTStockReportToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UpdatedPDTStockReportToolStripMenuItem.Click
         Dim form As New UPDStocklist
-        form.MdiParent = Me
-        form.Show()
-    End Sub
-
-    ' from Mainform.4.vb: GPProdNew
-    Private Sub ProductWiseGPToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProductWiseGPToolStripMenuItem.Click
-        ' Product-wise GP opens GPProdNew.
-        Dim form As New GPProdNew
         form.MdiParent = Me
         form.Show()
     End Sub
@@ -278,13 +239,6 @@ Partial Public Class Mainform
 
         q.MdiParent = Me
         q.Show()
-    End Sub
-
-    ' from Mainform.5.vb: TypewiseSales
-    Private Sub TypewiseSalesReg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TypewiseSalesReg.Click
-        Dim X1 As New TypewiseSales
-        X1.MdiParent = Me
-        X1.Show()
     End Sub
 
     ' from Mainform.5.vb: Tracking
