@@ -381,5 +381,17 @@ Partial Public Class MainFormOLD
         n.Show()
     End Sub
 
+    Private Sub Month_Wise_Sales_Click(sender As Object, e As EventArgs) Handles Month_Wise_Sales.Click
+        Dim New_Month_Wise_Sales As New MthSalesNew
+        New_Month_Wise_Sales.MdiParent = Me
+        New_Month_Wise_Sales.Show()
+    End Sub
+
+    Private Sub Customer_Wise_GP_Click(sender As Object, e As EventArgs) Handles Customer_Wise_GP.Click
+        Dim new_gp_cus_frm As New GPCUS()
+        new_gp_cus_frm.MdiParent = Me
+        new_gp_cus_frm.Show()
+    End Sub
+
 End Class
 End Namespace

@@ -183,20 +183,6 @@ Partial Public Class MainFormOLD
         newiss.Show()
     End Sub
 
-    ' from MainFormOLD.5.vb: MthSalesNew
-    Private Sub Month_Wise_Sales_Click(sender As Object, e As EventArgs) Handles Month_Wise_Sales.Click
-        Dim New_Month_Wise_Sales As New MthSalesNew
-        New_Month_Wise_Sales.MdiParent = Me
-        New_Month_Wise_Sales.Show()
-    End Sub
-
-    ' from MainFormOLD.5.vb: GPCUS
-    Private Sub Customer_Wise_GP_Click(sender As Object, e As EventArgs) Handles Customer_Wise_GP.Click
-        Dim new_gp_cus_frm As New GPCUS()
-        new_gp_cus_frm.MdiParent = Me
-        new_gp_cus_frm.Show()
-    End Sub
-
     ' from MainFormOLD.5.vb: QuoteStatus
     Private Sub QuotStatus_Click(sender As Object, e As EventArgs) Handles QuotStatus.Click
         Dim n As New QuoteStatus()

@@ -953,5 +953,34 @@ Partial Public Class Mainform
         form.Show()
     End Sub
 
+    Private Sub SalesmanwiseDetailsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        ' Opens the same form type as the SalesManWiseSales menu, and each call creates its own
+        ' window.
+        Dim form As New SalesmanwiseDetails
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    Private Sub SalesManWiseSalesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalesManWiseSalesToolStripMenuItem.Click
+        ' Also opened from SalesmanwiseDetailsToolStripMenuItem_Click. Each click adds another
+        ' window.
+        Dim form As New SalesmanwiseDetails
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    Private Sub ToolStripMthsale_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMthsale.Click
+        Dim form As New MthSalesNew
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    Private Sub CustomerWiseGPToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CustomerWiseGPToolStripMenuItem.Click
+        ' Customer-wise GP opens GPCUS.
+        Dim frm As New GPCUS
+        frm.MdiParent = Me
+        frm.Show()
+    End Sub
+
 End Class
 End Namespace

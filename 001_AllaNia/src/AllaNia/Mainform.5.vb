@@ -654,5 +654,11 @@ Partial Public Class Mainform
         X1.Show()
     End Sub
 
+    Private Sub SalesFlashToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalesFlashToolStripMenuItem.Click
+        Dim x As New SalesFlash
+        x.MdiParent = Me
+        x.Show()
+    End Sub
+
 End Class
 End Namespace

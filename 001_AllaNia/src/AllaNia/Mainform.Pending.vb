@@ -41,15 +41,6 @@ Partial Public Class Mainform
         product.Show()
     End Sub
 
-    ' from Mainform.4.vb: SalesmanwiseDetails
-    Private Sub SalesmanwiseDetailsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        ' Opens the same form type as the SalesManWiseSales menu, and each call creates its own
-        ' window.
-        Dim form As New SalesmanwiseDetails
-        form.MdiParent = Me
-        form.Show()
-    End Sub
-
     ' from Mainform.4.vb: purchaseregbillwise
     Private Sub ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         ' purchaseregbillwise is the same type as PurchaseRegBillwise, which the BillWisePurhase
@@ -112,15 +103,6 @@ Partial Public Class Mainform
 
     End Sub
 
-    ' from Mainform.4.vb: SalesmanwiseDetails
-    Private Sub SalesManWiseSalesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalesManWiseSalesToolStripMenuItem.Click
-        ' Also opened from SalesmanwiseDetailsToolStripMenuItem_Click. Each click adds another
-        ' window.
-        Dim form As New SalesmanwiseDetails
-        form.MdiParent = Me
-        form.Show()
-    End Sub
-
     ' from Mainform.4.vb: QTNRegNew
     Private Sub QuotationRegisterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles QuotationRegisterToolStripMenuItem.Click
         Dim form As New QTNRegNew
@@ -159,13 +141,6 @@ Partial Public Class Mainform
         form.Show()
     End Sub
 
-    ' from Mainform.4.vb: MthSalesNew
-    Private Sub ToolStripMthsale_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMthsale.Click
-        Dim form As New MthSalesNew
-        form.MdiParent = Me
-        form.Show()
-    End Sub
-
     ' from Mainform.4.vb: PurchaseRegNew
     Private Sub PurchaseRegisterToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PurchaseRegisterToolStripMenuItem.Click
         ' The purchase register in the purchase menu opens PurchaseRegNew. The accounts purchase
@@ -194,14 +169,6 @@ Partial Public Class Mainform
         Dim form As New UPDStocklist
         form.MdiParent = Me
         form.Show()
-    End Sub
-
-    ' from Mainform.4.vb: GPCUS
-    Private Sub CustomerWiseGPToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CustomerWiseGPToolStripMenuItem.Click
-        ' Customer-wise GP opens GPCUS.
-        Dim frm As New GPCUS
-        frm.MdiParent = Me
-        frm.Show()
     End Sub
 
     ' from Mainform.4.vb: Locissue
@@ -253,13 +220,6 @@ Partial Public Class Mainform
         Dim f As New UnUpdReg
         f.MdiParent = Me
         f.Show()
-    End Sub
-
-    ' from Mainform.5.vb: SalesFlash
-    Private Sub SalesFlashToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalesFlashToolStripMenuItem.Click
-        Dim x As New SalesFlash
-        x.MdiParent = Me
-        x.Show()
     End Sub
 
     ' from Mainform.5.vb: PendPuOrd

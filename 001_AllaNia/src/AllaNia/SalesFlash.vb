@@ -1,0 +1,177 @@
+Imports DevExpress.Utils
+Namespace allaNia
+''' <summary>
+''' Sales flash (Inventory > Reports > Analysis Reports > Sales Flash): the sales of the period
+''' of one salesman and one customer (all when left blank) summed by day, month, product or bill,
+''' as chosen in CmbOpt, with their cost and profit.
+''' </summary>
+Public Class SalesFlash
+    Dim Repdatafn As New ClassSalesManFn
+    Dim Repdata As New ClassSalesMan
+    Dim cusdata As New ClassAcmas
+    Dim cusdatafn As New ClassAcmasFn
+    Dim Brdata As New ClassBrmas
+    Dim BrdataFn As New ClassBrmasFn
+    Private M_Dt As New DataTable
+
+    Private Sub SalesFlash_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+        Me.WindowState = FormWindowState.Maximized
+    End Sub
+
+    Private Sub SalesFlash_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Me.KeyDown
+        If e.KeyCode = Keys.Escape Then
+            If MsgBox("Do You Want to Exit", MsgBoxStyle.YesNo + MsgBoxStyle.Question + MsgBoxStyle.DefaultButton2) = MsgBoxResult.Yes Then
+                Me.Close()
+            End If
+        ElseIf e.KeyCode = Keys.Enter Then
+            If TypeOf Me.ActiveControl Is Button Then
+                Return
+            End If
+            System.Windows.Forms.SendKeys.Send("{tab}")
+        End If
+    End Sub
+
+    Private Sub SalesFlash_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Me.Size = System.Windows.Forms.Screen.PrimaryScreen.WorkingArea.Size
+        Panel1.Width = Me.Width - 20
+        Panel1.Height = Me.Height - 150
+        GridControl1.Width = Panel1.Width - 15
+        GridControl1.Height = Panel1.Height
+        DtpFr.Value = System.DateTime.Today
+        CmbOpt.SelectedIndex = 0
+        txtBc.Text = m_DefaultBranch
+        LblBc.Text = ""
+        DbService1.Url = m_URL
+        If m_Sysc.BranchAccounting = True Then
+            LblBc.Visible = True
+            txtBc.Visible = True
+            lblbr.Visible = True
+            If Len(Trim(m_BranchCode)) <> 0 Then
+                txtBc.ReadOnly = True
+                txtBc.Text = m_BranchCode
+                BrdataFn.GetBrmas(txtBc.Text, Brdata, DbService1)
+                LblBc.Text = Brdata.Brnm
+                txtBc.TabStop = False
+            End If
+            If Len(Trim(m_UserBranch)) <> 0 Then
+                txtBc.Enabled = False
+            End If
+        End If
+    End Sub
+
+    Private Sub BtnOk_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnOk.Click
+        BtnOk.Enabled = False
+        GridView1.Columns.Clear()
+        GridControl1.DataSource = Nothing
+        M_Dt = New DataTable
+        Try
+            Select Case CmbOpt.SelectedIndex
+                Case 0
+                    M_Dt = DbService1.fvGetFLASHDATE(m_InvConstring, Format(DtpFr.Value, "yyyy-MM-dd"), Format(DtPto.Value, "yyyy-MM-dd"), Trim(txtBc.Text), 0, "", Trim(TxtCucod.Text), "", Trim(TxtRc.Text), "<SERVICE_USER>", "<SERVICE_PASSWORD>").Tables(0)
+                Case 1
+                    M_Dt = DbService1.fvGetFLASHMONTH(m_InvConstring, Format(DtpFr.Value, "yyyy-MM-dd"), Format(DtPto.Value, "yyyy-MM-dd"), Trim(txtBc.Text), 0, "", Trim(TxtCucod.Text), "", Trim(TxtRc.Text), "<SERVICE_USER>", "<SERVICE_PASSWORD>").Tables(0)
+                Case 2
+                    M_Dt = DbService1.fvGetFLASHPROD(m_InvConstring, Format(DtpFr.Value, "yyyy-MM-dd"), Format(DtPto.Value, "yyyy-MM-dd"), Trim(txtBc.Text), 0, "", Trim(TxtCucod.Text), "", Trim(TxtRc.Text), "<SERVICE_USER>", "<SERVICE_PASSWORD>").Tables(0)
+                Case Else
+                    M_Dt = DbService1.fvGetFLASHINV(m_InvConstring, Format(DtpFr.Value, "yyyy-MM-dd"), Format(DtPto.Value, "yyyy-MM-dd"), Trim(txtBc.Text), 0, "", "", Trim(TxtCucod.Text), Trim(TxtRc.Text), "<SERVICE_USER>", "<SERVICE_PASSWORD>").Tables(0)
+            End Select
+        Catch ex As Exception
+            MessageBox.Show(ex.Message + System.Environment.NewLine)
+        End Try
+        GridControl1.DataSource = M_Dt
+        Try
+            NumCol("Qty", m_Iqtypos)
+            NumCol("Sales", m_IDecpos)
+            NumCol("Cost", m_IDecpos)
+            NumCol("Profit", m_IDecpos)
+            NumCol("Bills", 0)
+            GridView1.Focus()
+        Catch ex As Exception
+        End Try
+        BtnOk.Enabled = True
+    End Sub
+
+    ''' <summary>A money or quantity column: right aligned, in Dec places, with its sum in each group and in the footer.</summary>
+    Private Sub NumCol(ByVal Nm As String, ByVal Dec As Integer)
+        Dim Gsi As New DevExpress.XtraGrid.GridGroupSummaryItem
+        GridView1.Columns(Nm).DisplayFormat.FormatType = FormatType.Numeric
+        GridView1.Columns(Nm).DisplayFormat.FormatString = "N" & Trim(Str(Dec))
+        GridView1.Columns(Nm).AppearanceHeader.TextOptions.HAlignment = HorzAlignment.Far
+        GridView1.Columns(Nm).AppearanceCell.TextOptions.HAlignment = HorzAlignment.Far
+        Gsi.FieldName = Nm
+        Gsi.SummaryType = DevExpress.Data.SummaryItemType.Sum
+        Gsi.ShowInGroupColumnFooter = GridView1.Columns(Nm)
+        Gsi.DisplayFormat = "{0:n" & Dec.ToString & "}"
+        GridView1.GroupSummary.Add(Gsi)
+        GridView1.Columns(Nm).SummaryItem.SummaryType = DevExpress.Data.SummaryItemType.Sum
+        GridView1.Columns(Nm).SummaryItem.DisplayFormat = "{0:n" & Dec.ToString & "}"
+    End Sub
+
+    Private Sub txtBc_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles txtBc.KeyDown
+        If e.KeyCode = Keys.F3 Then
+            m_SrchBranch(txtBc, "")
+        End If
+    End Sub
+
+    Private Sub txtBc_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtBc.Validating
+        If Len(Trim(txtBc.Text)) = 0 Then
+            Exit Sub
+        End If
+        BrdataFn.GetBrmas(Trim(txtBc.Text), Brdata, DbService1)
+        If Brdata.BrExists = False Then
+            e.Cancel = True
+        Else
+            LblBc.Text = Brdata.Brnm
+        End If
+    End Sub
+
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        GridView1.OptionsPrint.RtfPageHeader = m_sFirm & Chr(13) & Chr(10) & "Sales Flash from " & Format(DtpFr.Value, "dd/MM/yyyy") & " To " & Format(DtPto.Value, "dd/MM/yyyy")
+        GridView1.ShowRibbonPrintPreview()
+    End Sub
+
+    Private Sub BtnClose_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnClose.Click
+        Me.Close()
+    End Sub
+
+    Private Sub TxtRc_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles TxtRc.KeyDown
+        If e.KeyCode = Keys.F3 Then
+            m_srchRepMas(TxtRc)
+        End If
+    End Sub
+
+    ''' <summary>A blank rep takes every rep. An unknown one keeps the focus in the box.</summary>
+    Private Sub TxtRc_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtRc.Validating
+        LblRc.Text = ""
+        If Len(Trim(TxtRc.Text)) = 0 Then
+            Exit Sub
+        End If
+        Repdatafn.GetRepMas(TxtRc.Text, Repdata)
+        If Repdata.CRM_EXIST Then
+            LblRc.Text = Repdata.CRM_NM
+        Else
+            e.Cancel = True
+        End If
+    End Sub
+
+    Private Sub TxtCucod_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles TxtCucod.KeyDown
+        If e.KeyCode = Keys.F3 Then
+            m_SrchAcmas(TxtCucod, "")
+        End If
+    End Sub
+
+    ''' <summary>A blank customer takes every customer. An unknown one keeps the focus in the box.</summary>
+    Private Sub TxtCucod_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtCucod.Validating
+        LblCucod.Text = ""
+        If Len(Trim(TxtCucod.Text)) = 0 Then
+            Exit Sub
+        End If
+        cusdatafn.GetAcmas(TxtCucod.Text, cusdata, DbService1)
+        If cusdata.AcExists Then
+            LblCucod.Text = cusdata.Acnm
+        Else
+            e.Cancel = True
+        End If
+    End Sub
+End Class
+End Namespace
