@@ -20,7 +20,7 @@ Public Class GPProdNew
                 Me.Close()
             End If
         ElseIf e.KeyCode = Keys.Enter Then
-            If TypeOf Me.ActiveControl Is Button Then
+            If TypeOf Me.ActiveControl Is Button Or TypeOf Me.ActiveControl Is DataGridView Then
                 Return
             End If
             System.Windows.Forms.SendKeys.Send("{tab}")

@@ -26,7 +26,7 @@ Public Class SalesmanwiseDetails
                 Me.Close()
             End If
         ElseIf e.KeyCode = Keys.Enter Then
-            If TypeOf Me.ActiveControl Is Button Then
+            If TypeOf Me.ActiveControl Is Button Or TypeOf Me.ActiveControl Is DataGridView Then
                 Return
             End If
             System.Windows.Forms.SendKeys.Send("{tab}")

@@ -21,7 +21,7 @@ Public Class TypewiseSales
                 Me.Close()
             End If
         ElseIf e.KeyCode = Keys.Enter Then
-            If TypeOf Me.ActiveControl Is Button Then
+            If TypeOf Me.ActiveControl Is Button Or TypeOf Me.ActiveControl Is DataGridView Then
                 Return
             End If
             System.Windows.Forms.SendKeys.Send("{tab}")
