@@ -660,5 +660,16 @@ Partial Public Class Mainform
         frm1.Show()
     End Sub
 
+    Private Sub TypewiseSalesReg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TypewiseSalesReg.Click
+        Dim X1 As New TypewiseSales
+        X1.MdiParent = Me
+        X1.Show()
+    End Sub
+
+    Private Sub SalesFlashToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalesFlashToolStripMenuItem.Click
+        Dim x As New SalesFlash
+        x.MdiParent = Me
+        x.Show()
+    End Sub
+
 End Class
-End Namespace
