@@ -364,8 +364,9 @@ Public Class CRNote
                     amt = rnull(Row.Cells("le_amt").Value)
                     tot_amt = tot_amt + amt
                 End If
-                ' Serial numbers are renumbered from 1 in display order on every recalculation.
-                Row.Cells("le_sn").Value = rowindex
+                ' Serial numbers are renumbered from 1 in display order on every recalculation; the
+                ' grid's empty new row has none (under Mono, writing its cell throws).
+                If Not Row.IsNewRow Then Row.Cells("le_sn").Value = rowindex
 
             Next
 

@@ -370,7 +370,7 @@ Public Class DRNote
                     mnetsum = mnetsum + (mrate)
                 End If
 
-                objrow.Cells("le_sn").Value = i
+                If Not objrow.IsNewRow Then objrow.Cells("le_sn").Value = i
 
             Next
             LblTotal.Text = TransformN(mnetsum, 12, m_IDecpos, True)

@@ -1,0 +1,197 @@
+Imports System.ComponentModel
+Imports allaNia
+
+''' <summary>The voucher screens of the Transactions menu that VoucherTests leaves out: each entered
+''' through its own screen as Mainform opens it, saved with CmdSave, read back from the ledger.</summary>
+Public Class VoucherJobTests
+    ''' <summary>The voucher's ledger lines (code, side, amount) in line order.</summary>
+    Private Shared Function Lines(vtyp As String, vn As Double) As DataTable
+        Return Q("select le_sn, le_cod, le_tc, le_amt from ledger where le_vtyp='" & vtyp & "' and le_vn=" & vn & " order by le_sn")
+    End Function
+
+    ''' <summary>Asserts line i of the table: code, side (1 debit, 2 credit) and amount.</summary>
+    Private Shared Sub Posted(t As DataTable, i As Integer, code As String, tc As String, amount As Double)
+        Assert.True(t.Rows.Count > i, Dump(t))
+        Assert.Equal(code, t.Rows(i)("le_cod").ToString())
+        Assert.Equal(tc, t.Rows(i)("le_tc").ToString().Trim())
+        Assert.Equal(amount, CDbl(t.Rows(i)("le_amt")))
+    End Sub
+
+    <Fact>
+    Public Sub A_cash_payment_credits_cash_and_debits_the_supplier()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Dim f = OpenFrom(Of Paymentvoucher)(m.Payment_Voucher)
+                   Assert.Equal("CASH", f.TxtCode.Text.Trim())
+                   Call_(f, "Txtvou_GotFocus", f.Txtvou, EventArgs.Empty)
+                   Dim vn = Val(f.Txtvou.Text)
+                   Cell(f.KtFlex1, 1, 1, "S001")
+                   Cell(f.KtFlex1, 1, 5, "310")
+                   f.TxtNar.Text = "V2 PAYMENT"
+                   f.CmdSave.PerformClick()
+                   Dim t = Lines("03", vn)
+                   Assert.Equal(2, t.Rows.Count)
+                   Posted(t, 0, "CASH", "2", 310)
+                   Posted(t, 1, "S001", "1", 310)
+                   f.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub A_contra_debits_the_bank_and_credits_cash()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Dim f = OpenFrom(Of ContraXgrid)(m.Contravoucher)
+                   f.TxtCode.Text = "BANK1"
+                   Call_(f, "TxtCode_Validating", f.TxtCode, New CancelEventArgs())
+                   Call_(f, "Txtvou_GotFocus", f.Txtvou, EventArgs.Empty)
+                   Dim vn = Val(f.Txtvou.Text)
+                   Dim sp = CType(Field(f, "SpDt"), DataTable)
+                   Dim r = sp.NewRow() : r("Sn") = 1 : r("AcCode") = "CASH" : r("Branch") = "HO" : r("RefNo") = "V2C1" : r("CrAmount") = 220 : sp.Rows.Add(r)
+                   f.CmdSave.PerformClick()
+                   Dim t = Lines("60", vn)
+                   Assert.Equal(2, t.Rows.Count)
+                   Posted(t, 0, "BANK1", "1", 220)
+                   Posted(t, 1, "CASH", "2", 220)
+                   f.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub A_sales_voucher_debits_the_customer_and_credits_sales()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Account("V2SA", "V2 SALES", "SA")
+                   Dim f = OpenFrom(Of Salesvoucher)(m.Sales_Voucher)
+                   Call_(f, "Txtvou_GotFocus", f.Txtvou, EventArgs.Empty)
+                   Dim vn = Val(f.Txtvou.Text)
+                   Cell(f.KtFlex1, 1, 1, "C001")
+                   Cell(f.KtFlex1, 1, 5, "510")
+                   Cell(f.KtFlex1, 2, 1, "V2SA")
+                   Cell(f.KtFlex1, 2, 6, "510")
+                   f.CmdSave.PerformClick()
+                   Dim t = Lines("02", vn)
+                   Assert.Equal(2, t.Rows.Count)
+                   Posted(t, 0, "C001", "1", 510)
+                   Posted(t, 1, "V2SA", "2", 510)
+                   f.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub A_sales_return_voucher_credits_the_customer()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Account("V2SA", "V2 SALES", "SA")
+                   Dim f = OpenFrom(Of SalesReturnvoucher)(m.Sales_Return)
+                   Call_(f, "Txtvou_GotFocus", f.Txtvou, EventArgs.Empty)
+                   Dim vn = Val(f.Txtvou.Text)
+                   Cell(f.KtFlex1, 1, 1, "V2SA")
+                   Cell(f.KtFlex1, 1, 5, "120")
+                   Cell(f.KtFlex1, 2, 1, "C001")
+                   Cell(f.KtFlex1, 2, 6, "120")
+                   f.CmdSave.PerformClick()
+                   Dim t = Lines("07", vn)
+                   Assert.Equal(2, t.Rows.Count)
+                   Posted(t, 0, "V2SA", "1", 120)
+                   Posted(t, 1, "C001", "2", 120)
+                   f.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub A_purchase_voucher_credits_the_supplier_and_debits_purchases()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Account("V2PU", "V2 PURCHASES", "PU")
+                   Dim f = OpenFrom(Of Purchasevoucher)(m.Purchase_Voucher)
+                   Call_(f, "Txtvou_GotFocus", f.Txtvou, EventArgs.Empty)
+                   Dim vn = Val(f.Txtvou.Text)
+                   f.TxtCode.Text = "S001"
+                   Assert.False(Validate(f, "TxtCode_Validating", f.TxtCode))
+                   Cell(f.KtFlex1, 1, 1, "V2PU")
+                   Cell(f.KtFlex1, 1, 5, "640")
+                   f.CmdSave.PerformClick()
+                   Dim t = Lines("04", vn)
+                   Assert.Equal(2, t.Rows.Count)
+                   Posted(t, 0, "S001", "2", 640)
+                   Posted(t, 1, "V2PU", "1", 640)
+                   f.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub A_purchase_return_voucher_debits_the_supplier()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Account("V2PU", "V2 PURCHASES", "PU")
+                   Dim f = OpenFrom(Of PurchaseReturnvoucher)(m.Purchase_Return)
+                   Call_(f, "Txtvou_GotFocus", f.Txtvou, EventArgs.Empty)
+                   Dim vn = Val(f.Txtvou.Text)
+                   f.TxtCode.Text = "S001"
+                   Assert.False(Validate(f, "TxtCode_Validating", f.TxtCode))
+                   Cell(f.KtFlex1, 1, 1, "V2PU")
+                   Cell(f.KtFlex1, 1, 5, "90")
+                   f.CmdSave.PerformClick()
+                   Dim t = Lines("06", vn)
+                   Assert.Equal(2, t.Rows.Count)
+                   Posted(t, 0, "S001", "1", 90)
+                   Posted(t, 1, "V2PU", "2", 90)
+                   f.Close()
+               End Sub)
+    End Sub
+
+    ''' <summary>A note's grid line, as typed into the screen's table.</summary>
+    Private Shared Sub NoteLine(g As DataGridView, code As String, amount As Double)
+        Dim t = CType(g.DataSource, DataTable)
+        Dim r = t.NewRow()
+        r("le_cod") = code
+        r("le_amt") = amount
+        t.Rows.Add(r)
+        g.DataSource = Nothing
+        g.DataSource = t
+        Application.DoEvents()
+    End Sub
+
+    <Fact>
+    Public Sub A_credit_note_credits_the_customer()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Account("V2SA", "V2 SALES", "SA")
+                   Dim f = OpenFrom(Of CRNote)(m.Crnote)
+                   Call_(f, "TxtVou_GotFocus", f.TxtVou, EventArgs.Empty)
+                   Dim vn = Val(f.TxtVou.Text)
+                   Call_(f, "TxtVou_Validating", f.TxtVou, New CancelEventArgs())
+                   f.txtcode.Text = "C001"
+                   f.txtBc.Text = "HO"
+                   NoteLine(f.DgvVehicle, "V2SA", 75)
+                   f.CmdSave.PerformClick()
+                   Dim t = Lines("OC", vn)
+                   Assert.Equal(2, t.Rows.Count)
+                   Posted(t, 0, "C001", "2", 75)
+                   Posted(t, 1, "V2SA", "1", 75)
+                   f.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub A_debit_note_debits_the_supplier()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Account("V2PU", "V2 PURCHASES", "PU")
+                   Dim f = OpenFrom(Of DRNote)(m.DrNote)
+                   Call_(f, "TxtVou_GotFocus", f.TxtVou, EventArgs.Empty)
+                   Dim vn = Val(f.TxtVou.Text)
+                   Call_(f, "TxtVou_Validating", f.TxtVou, New CancelEventArgs())
+                   f.txtcode.Text = "S001"
+                   f.txtBc.Text = "HO"
+                   NoteLine(f.DgvVehicle, "V2PU", 65)
+                   f.CmdSave.PerformClick()
+                   Dim t = Lines("OD", vn)
+                   Assert.Equal(2, t.Rows.Count)
+                   Posted(t, 0, "S001", "1", 65)
+                   Posted(t, 1, "V2PU", "2", 65)
+                   f.Close()
+               End Sub)
+    End Sub
+End Class
