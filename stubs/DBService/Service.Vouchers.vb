@@ -552,11 +552,13 @@ Partial Public Class DBService
 
     ''' <summary>
     ''' What the account's vouchers left on account ('OAC' col rows) between the dates, in branch
-    ''' Brcod, as DataSet XML.
+    ''' Brcod, with the account's name and place, as DataSet XML; with no account (the Unadjusted
+    ''' Receipt report), what every customer's vouchers left.
     ''' </summary>
     Public Function GetUNADJRCT(ByVal sConnStr As String, ByVal FromDt As String, ByVal ToDt As String, ByVal Brcod As String, ByVal COD As String, ByVal WsName As String, ByVal WsPwd As String) As String
-        Dim Ds As DataSet = GetDataSet(sConnStr, "select co_vtyp, co_vn, co_sn as le_sn, co_dt, co_amt, le_rn, co_tc from col " &
-            "left join ledger on le_vtyp = co_vtyp and le_vn = co_vn and le_sn = co_sn where co_bno = 'OAC' and co_cod = @cod " &
+        Dim Ds As DataSet = GetDataSet(sConnStr, "select co_vtyp, co_vn, co_sn as le_sn, co_dt, co_amt, le_rn, co_tc, ac_nm, ac_pl from col join acmas on ac_id = co_acid " &
+            "left join ledger on le_vtyp = co_vtyp and le_vn = co_vn and le_sn = co_sn where co_bno = 'OAC' " &
+            "and (co_cod = @cod or (cast(@cod as text) = '' and ac_untyp = 'SD')) " &
             "and (cast(@bc as text) = '' or co_bc = @bc) and co_dt >= cast(@f as timestamp) and co_dt < cast(@t as timestamp) + interval '1 day' " &
             "and co_amt > 0.001 order by co_dt, co_vtyp, co_vn, co_sn",
             "cod", Trim(COD), "bc", Trim(Brcod), "f", FromDt, "t", ToDt)

@@ -195,3 +195,136 @@ Public Class VoucherJobTests
                End Sub)
     End Sub
 End Class
+
+''' <summary>Post-dated cheques issued (Transactions > PDC Out, the PDC Out Register, PDC
+''' Realisation): a cheque issued through PDCOUT, listed in the register with its status,
+''' realised into its bank.</summary>
+Public Class PdcOutTests
+    ''' <summary>A bank with its PDC out account (PDC setting), made once.</summary>
+    Private Shared Sub Bank()
+        Account("V2OB", "V2 OUT BANK", "BA")
+        Account("V2OP", "V2 PDC OUT", "CUL")
+        Dim Srv As New DBService.DBService With {.Url = m_URL}
+        Dim id = Function(c As String) CDbl(Q("select ac_id from acmas where ac_cod='" & c & "'").Rows(0)(0))
+        Call New ClassPDCFn().Add_pdcset(New ClassPDC With {.Bankcod = "V2OB", .BankId = id("V2OB"), .Incod = "", .Inid = 0, .Outcod = "V2OP", .OUtid = id("V2OP")}, Srv)
+    End Sub
+
+    ''' <summary>Issues a cheque to S001 through the PDC Out screen; returns its voucher number.</summary>
+    Private Shared Function Issue(m As Mainform, chq As String, amount As Double) As Double
+        Dim f = OpenFrom(Of PDCOUT)(m.pdcout)
+        Call_(f, "Txtvou_GotFocus", f.Txtvou, EventArgs.Empty)
+        Dim vn = Val(f.Txtvou.Text)
+        f.TxtCode.Text = "V2OP"
+        Cell(f.KtFlex1, 1, 1, "S001")
+        Cell(f.KtFlex1, 1, 3, chq)
+        Cell(f.KtFlex1, 1, 4, Format(m_Date.AddDays(20), "dd/MM/yyyy"))
+        Cell(f.KtFlex1, 1, 5, amount.ToString())
+        f.CmdSave.PerformClick()
+        f.Close()
+        Return vn
+    End Function
+
+    ''' <summary>The register's row of cheque chq, read from the PDC Out Register.</summary>
+    Private Shared Function RegisterRow(m As Mainform, chq As String) As DataRow
+        Dim f = OpenFrom(Of PDCOutreg)(m.PDCOutRegisterToolStripMenuItem)
+        f.Optdt.Checked = True
+        f.txtBc.Text = "HO"
+        f.MskDtf.Value = New Date(2026, 4, 1)
+        f.MskDtt.Value = New Date(2027, 3, 31)
+        f.BtnOk.PerformClick()
+        Dim t = CType(GridSource(f), DataTable)
+        f.Close()
+        Dim r = t.Rows.Cast(Of DataRow)().SingleOrDefault(Function(x) x("LE_RN").ToString() = chq)
+        Assert.True(r IsNot Nothing, Dump(t))
+        Return r
+    End Function
+
+    <Fact>
+    Public Sub A_PDC_issued_is_posted_as_PO_and_listed_in_the_register_as_pending()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Bank()
+                   Dim vn = Issue(m, "V2Q1", 275)
+                   Dim led = Q("select le_cod, le_tc, le_amt from ledger where le_vtyp='PO' and le_vn=" & vn & " order by le_sn")
+                   Assert.Equal(2, led.Rows.Count)
+                   Assert.Equal("V2OP", led.Rows(0)("le_cod").ToString())
+                   Assert.Equal("2", led.Rows(0)("le_tc").ToString().Trim())
+                   Assert.Equal(275.0, CDbl(led.Rows(0)("le_amt")))
+                   Assert.Equal("S001", led.Rows(1)("le_cod").ToString())
+                   Assert.Equal("1", led.Rows(1)("le_tc").ToString().Trim())
+                   Dim r = RegisterRow(m, "V2Q1")
+                   Assert.Equal("V2 OUT BANK", r("BANK").ToString())
+                   Assert.Equal(275.0, CDbl(r("LE_AMT")))
+                   Assert.Equal("", r("LE_FLG").ToString().Trim())
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PDC_realisation_credits_the_bank_with_an_issued_cheque_and_the_register_shows_it_realised()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Bank()
+                   Issue(m, "V2Q2", 185)
+                   Dim f = OpenFrom(Of PDCReal)(m.PDCRealisationToolStripMenuItem)
+                   f.OptOut.Checked = True
+                   f.TxtBank.Text = "V2OB"
+                   Call_(f, "TxtBank_Validating", f.TxtBank, New CancelEventArgs())
+                   f.TxtBc.Text = "HO"
+                   f.MskDtf.Value = New Date(2026, 4, 1)
+                   f.MskDtt.Value = New Date(2027, 3, 31)
+                   f.BtnOk.PerformClick()
+                   Dim t = CType(f.DgvPdc.DataSource, DataTable)
+                   Dim r = t.Rows.Cast(Of DataRow)().SingleOrDefault(Function(x) x("LE_RN").ToString() = "V2Q2")
+                   Assert.True(r IsNot Nothing, Dump(t))
+                   r("Sel") = True
+                   f.dtpdt.Value = m_Date
+                   f.CmdSave.PerformClick()
+                   Dim pr = Q("select le_cod, le_tc, le_amt from ledger where le_vtyp='PR' and le_vn=(select le_vn from ledger where le_vtyp='PR' and le_rn='V2Q2' limit 1) order by le_sn")
+                   Assert.Equal(2, pr.Rows.Count)
+                   Assert.Equal("V2OB", pr.Rows(0)("le_cod").ToString())
+                   Assert.Equal("2", pr.Rows(0)("le_tc").ToString().Trim())
+                   Assert.Equal(185.0, CDbl(pr.Rows(0)("le_amt")))
+                   Assert.Equal("V2OP", pr.Rows(1)("le_cod").ToString())
+                   Assert.Equal("1", pr.Rows(1)("le_tc").ToString().Trim())
+                   f.Close()
+                   Assert.Equal("P", RegisterRow(m, "V2Q2")("LE_FLG").ToString().Trim())
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PDC_realisation_refuses_a_blank_bank()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Dim f = OpenFrom(Of PDCReal)(m.PDCRealisationToolStripMenuItem)
+                   f.TxtBank.Text = ""
+                   Dim before = Ui.Messages.Count
+                   f.CmdSave.PerformClick()
+                   Ui.Until(Function() Ui.Messages.Count > before)
+                   Assert.Equal("Bank Blank ! Cannot Save", Ui.LastMessage())
+                   f.Close()
+               End Sub)
+    End Sub
+End Class
+
+''' <summary>Books > Unadjusted Receipt: what customers paid on account, not set against a bill.</summary>
+Public Class UnAdjRctTests
+    <Fact>
+    Public Sub Unadjusted_receipt_lists_a_receipt_on_account_under_its_customer()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Account("V2UC", "V2 UNADJ CUSTOMER", "SD")
+                   Dim vn = PostReceipt(m_Date, "V2UC", 333, "V2UR1")
+                   Dim f = OpenFrom(Of UnAdjRct)(m.UnadjustedReceiptToolStripMenuItem)
+                   f.MskDtf.Value = New Date(2026, 4, 1)
+                   f.MskDtt.Value = New Date(2027, 3, 31)
+                   f.BtnOk.PerformClick()
+                   Dim t = CType(GridSource(f), DataTable)
+                   Dim r = t.Rows.Cast(Of DataRow)().SingleOrDefault(Function(x) x("s_no").ToString() = "V2UR1")
+                   Assert.True(r IsNot Nothing, Dump(t))
+                   Assert.Equal("Rv " & vn, r("s_vn").ToString())
+                   Assert.StartsWith("V2 UNADJ CUSTOMER", UCase(r("s_des").ToString()))
+                   Assert.Equal(333.0, CDbl(r("s_dr")))
+                   f.Close()
+               End Sub)
+    End Sub
+End Class
