@@ -141,6 +141,120 @@ Public Class VoucherJobTests
                End Sub)
     End Sub
 
+    ''' <summary>A line of a branchwise grid screen's table (its SpDt), as typed.</summary>
+    Private Shared Sub GridLine(f As Form, code As String, ref As String, col As String, amount As Double)
+        Dim t = CType(Field(f, "SpDt"), DataTable)
+        Dim r = t.NewRow()
+        r("Sn") = t.Rows.Count + 1 : r("AcCode") = code : r("Branch") = "HO" : r("RefNo") = ref : r(col) = amount
+        r("Acid") = CDbl(Q("select ac_id from acmas where ac_cod='" & code & "'").Rows(0)(0))
+        r("Brid") = CDbl(Q("select br_id from brmas where br_cod='HO'").Rows(0)(0))
+        t.Rows.Add(r)
+    End Sub
+
+    <Fact>
+    Public Sub Receipt_voucher_advanced_debits_cash_and_credits_the_customer_as_type_50()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Dim f = OpenFrom(Of BRRctvouAdvXgrid)(m.ReceiptVocuherAdvanced)
+                   Assert.True(f.CmdSave.Enabled)
+                   f.TxtCode.Text = "CASH"
+                   Call_(f, "TxtCode_Validating", f.TxtCode, New CancelEventArgs())
+                   Call_(f, "Txtvou_GotFocus", f.Txtvou, EventArgs.Empty)
+                   Dim vn = Val(f.Txtvou.Text)
+                   f.TxtBc.Text = "HO"
+                   GridLine(f, "C001", "V2A1", "CrAmount", 415)
+                   f.CmdSave.PerformClick()
+                   Dim t = Lines("50", vn)
+                   Assert.Equal(2, t.Rows.Count)
+                   Posted(t, 0, "CASH", "1", 415)
+                   Posted(t, 1, "C001", "2", 415)
+                   f.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Payment_voucher_advanced_credits_the_bank_and_debits_the_supplier_as_type_55()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Dim f = OpenFrom(Of BRPayvouAdvXgrid)(m.PaymentvoucherADV)
+                   Assert.True(f.CmdSave.Enabled)
+                   f.TxtCode.Text = "BANK1"
+                   Call_(f, "TxtCode_Validating", f.TxtCode, New CancelEventArgs())
+                   Call_(f, "Txtvou_GotFocus", f.Txtvou, EventArgs.Empty)
+                   Dim vn = Val(f.Txtvou.Text)
+                   f.TxtBc.Text = "HO"
+                   GridLine(f, "S001", "V2A2", "DrAmount", 235)
+                   f.CmdSave.PerformClick()
+                   Dim t = Lines("55", vn)
+                   Assert.Equal(2, t.Rows.Count)
+                   Posted(t, 0, "BANK1", "2", 235)
+                   Posted(t, 1, "S001", "1", 235)
+                   f.Close()
+               End Sub)
+    End Sub
+
+    ''' <summary>A collection of type vtyp (Ca cash, CC cheque) from party, saved through the program's
+    ''' ClassAcRctFn with the head row its screen writes (no bills settled).</summary>
+    Private Shared Sub Collect(vtyp As String, party As String, amount As Double, chq As String)
+        Dim h As New DataTable("Table"), d As New DataTable("Table")
+        For Each c In {"H_DT", "H_OBC", "H_BRCOD", "H_CUCOD", "H_RC", "H_CHENO", "H_CHDT", "H_AMT", "H_REP", "H_CDT", "H_FLG"}
+            h.Columns.Add(c, GetType(String))
+        Next
+        For Each c In {"C_SNO", "C_BNO", "C_BDT", "C_AMT", "C_DIS", "C_BC", "C_BRCOD", "C_COD", "C_DT"}
+            d.Columns.Add(c, GetType(String))
+        Next
+        Dim dt = Format(m_Date, "yyyy-MM-dd")
+        h.Rows.Add(dt, If(vtyp = "CC", "BANK1", ""), "HO", party, "", chq, dt, amount, "", dt, "")
+        Dim hw As New IO.StringWriter, dw As New IO.StringWriter
+        h.WriteXml(hw) : d.WriteXml(dw)
+        Dim r As New ClassAcRct With {.CR_RCTNO = "", .HDET = hw.ToString(), .TDET = dw.ToString()}
+        If vtyp = "CC" Then Call New ClassAcRctFn().Addchrct(r, 0, 0, "HO") Else Call New ClassAcRctFn().Addcashrct(r, 0, 0, "HO")
+    End Sub
+
+    ''' <summary>Opens the ledger of code and presses Enter on its line of voucher type vtyp.</summary>
+    Private Shared Sub DrillDown(m As Mainform, code As String, vtyp As String)
+        Dim f = OpenFrom(Of LedgerNew)(m.Ledger)
+        f.TxtCode.Text = code
+        f.txtBc.Text = "HO"
+        f.MskDtf.Value = New Date(2026, 4, 1)
+        f.MskDtt.Value = New Date(2027, 3, 31)
+        f.BtnOk.PerformClick()
+        Dim h = Enumerable.Range(0, f.GridView1.DataRowCount).First(Function(i) Convert.ToString(f.GridView1.GetRowCellValue(i, "s_vtyp")) = vtyp)
+        f.GridView1.FocusedRowHandle = h
+        Call_(f, "GridView1_KeyDown", f.GridView1, New KeyEventArgs(Keys.Enter))
+    End Sub
+
+    <Fact>
+    Public Sub The_ledger_s_drill_down_opens_a_cash_collection_in_CashRctMST()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Account("V2CR", "V2 CASH PARTY", "SD")
+                   Collect("Ca", "V2CR", 140, "")
+                   DrillDown(m, "V2CR", "Ca")
+                   Ui.Until(Function() Ui.Open(Of CashRctMST)() IsNot Nothing AndAlso Ui.Open(Of CashRctMST)().Visible)
+                   Dim c = Ui.Open(Of CashRctMST)()
+                   Ui.Until(Function() c.TxtCustCode.Text = "V2CR", 10)
+                   Assert.Equal(140.0, Val(c.TxtAmt.Text))
+                   c.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub The_ledger_s_drill_down_opens_a_cheque_collection_in_ChRCTMST()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Account("V2CQ", "V2 CHEQUE PARTY", "SD")
+                   Collect("CC", "V2CQ", 160, "V2CH1")
+                   DrillDown(m, "V2CQ", "CC")
+                   Ui.Until(Function() Ui.Open(Of ChRCTMST)() IsNot Nothing AndAlso Ui.Open(Of ChRCTMST)().Visible)
+                   Dim c = Ui.Open(Of ChRCTMST)()
+                   Ui.Until(Function() c.TxtCustCode.Text = "V2CQ", 10)
+                   Assert.Equal(160.0, Val(c.TxtAmt.Text))
+                   Assert.Equal("V2CH1", c.TxtCheno.Text.Trim())
+                   c.Close()
+               End Sub)
+    End Sub
+
     ''' <summary>A note's grid line, as typed into the screen's table.</summary>
     Private Shared Sub NoteLine(g As DataGridView, code As String, amount As Double)
         Dim t = CType(g.DataSource, DataTable)

@@ -35,17 +35,18 @@ Public Class ClassAcRctFn
     Private Srv As New DBService.DBService
 
     ''' <summary>
-    ''' Copies the head columns of the voucher's first row.
+    ''' Copies the head columns of the voucher's first row; the dates as the screens' date
+    ''' pickers take them as text (dd/MM/yyyy).
     ''' </summary>
     Private Sub FillHead(ByVal Dr As DataRow, ByVal Rctdata As ClassAcRct)
         Rctdata.CR_RCTNO = RnullS(Dr("cr_rctno"))
-        Rctdata.CR_DT = Format(Rnulld(Dr("cr_dt")), "yyyy-MM-dd")
+        Rctdata.CR_DT = Format(Rnulld(Dr("cr_dt")), "dd/MM/yyyy")
         Rctdata.CR_RC = RnullS(Dr("cr_rc"))
         Rctdata.CR_CUCOD = RnullS(Dr("cr_cucod"))
         Rctdata.CR_PARTY = RnullS(Dr("cr_party"))
         Rctdata.CR_USER = RnullS(Dr("cr_user"))
         Rctdata.CR_CHEQUENO = RnullS(Dr("cr_chequeno"))
-        Rctdata.CR_CHEQUEDT = Format(Rnulld(Dr("cr_chequedt")), "yyyy-MM-dd")
+        Rctdata.CR_CHEQUEDT = Format(Rnulld(Dr("cr_chequedt")), "dd/MM/yyyy")
         Rctdata.CR_CHEQUEAMT = rnull(Dr("cr_chequeamt"))
         Rctdata.CR_BRCOD = RnullS(Dr("cr_brcod"))
         Rctdata.CR_BRID = rnull(Dr("cr_brid"))
