@@ -38,22 +38,48 @@ Public Class VoucherJobTests
     End Sub
 
     <Fact>
-    Public Sub A_contra_debits_the_bank_and_credits_cash()
+    Public Sub A_payment_voucher_keeps_a_party_out_of_its_cash_or_bank_box()
         Ui.Run(Sub()
                    Dim m = Admin()
-                   Dim f = OpenFrom(Of ContraXgrid)(m.Contravoucher)
+                   Dim f = OpenFrom(Of Paymentvoucher)(m.Payment_Voucher)
+                   f.TxtCode.Text = "S001"
+                   Assert.True(Validate(f, "TxtCode_Validating", f.TxtCode))
                    f.TxtCode.Text = "BANK1"
+                   Assert.False(Validate(f, "TxtCode_Validating", f.TxtCode))
+                   Assert.Equal("CITY BANK", f.LblCabank.Text.Trim())
+                   f.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub A_contra_debits_the_bank_and_credits_cash_and_the_ledger_opens_it_in_Contravou()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Account("V2CB", "V2 CONTRA BANK", "BA")
+                   Dim f = OpenFrom(Of ContraXgrid)(m.Contravoucher)
+                   f.TxtCode.Text = "V2CB"
                    Call_(f, "TxtCode_Validating", f.TxtCode, New CancelEventArgs())
                    Call_(f, "Txtvou_GotFocus", f.Txtvou, EventArgs.Empty)
                    Dim vn = Val(f.Txtvou.Text)
                    Dim sp = CType(Field(f, "SpDt"), DataTable)
                    Dim r = sp.NewRow() : r("Sn") = 1 : r("AcCode") = "CASH" : r("Branch") = "HO" : r("RefNo") = "V2C1" : r("CrAmount") = 220 : sp.Rows.Add(r)
                    f.CmdSave.PerformClick()
+                   f.Close()
                    Dim t = Lines("60", vn)
                    Assert.Equal(2, t.Rows.Count)
-                   Posted(t, 0, "BANK1", "1", 220)
+                   Posted(t, 0, "V2CB", "1", 220)
                    Posted(t, 1, "CASH", "2", 220)
-                   f.Close()
+                   DrillDown(m, "V2CB", "60")
+                   Ui.Until(Function() Ui.Open(Of Contravou)() IsNot Nothing AndAlso Ui.Open(Of Contravou)().Visible)
+                   Dim c = Ui.Open(Of Contravou)()
+                   ' The number box sends itself a TAB to load the voucher; under Xvfb the key may not
+                   ' arrive, so focus moves on as the TAB would move it.
+                   Ui.Until(Function() Val(c.Txtvou.Text) = vn, 10)
+                   If c.Txtvou.Focused Then c.SelectNextControl(c.Txtvou, True, True, True, True)
+                   Ui.Until(Function() c.KtFlex1.get_TextMatrix(1, 1) = "CASH", 10)
+                   Assert.Equal(vn, Val(c.Txtvou.Text))
+                   Assert.Equal("V2CB", c.TxtCode.Text.Trim())
+                   c.Close()
                End Sub)
     End Sub
 
@@ -211,7 +237,7 @@ Public Class VoucherJobTests
         If vtyp = "CC" Then Call New ClassAcRctFn().Addchrct(r, 0, 0, "HO") Else Call New ClassAcRctFn().Addcashrct(r, 0, 0, "HO")
     End Sub
 
-    ''' <summary>Opens the ledger of code and presses Enter on its line of voucher type vtyp.</summary>
+    ''' <summary>Opens the ledger of code and presses Enter on its last line of voucher type vtyp.</summary>
     Private Shared Sub DrillDown(m As Mainform, code As String, vtyp As String)
         Dim f = OpenFrom(Of LedgerNew)(m.Ledger)
         f.TxtCode.Text = code
@@ -219,7 +245,7 @@ Public Class VoucherJobTests
         f.MskDtf.Value = New Date(2026, 4, 1)
         f.MskDtt.Value = New Date(2027, 3, 31)
         f.BtnOk.PerformClick()
-        Dim h = Enumerable.Range(0, f.GridView1.DataRowCount).First(Function(i) Convert.ToString(f.GridView1.GetRowCellValue(i, "s_vtyp")) = vtyp)
+        Dim h = Enumerable.Range(0, f.GridView1.DataRowCount).Last(Function(i) Convert.ToString(f.GridView1.GetRowCellValue(i, "s_vtyp")) = vtyp)
         f.GridView1.FocusedRowHandle = h
         Call_(f, "GridView1_KeyDown", f.GridView1, New KeyEventArgs(Keys.Enter))
     End Sub
@@ -358,7 +384,8 @@ Public Class PdcOutTests
         Ui.Run(Sub()
                    Dim m = Admin()
                    Bank()
-                   Dim vn = Issue(m, "V2Q1", 275)
+                   Dim chq = "V2Q" & DateTime.Now.Ticks Mod 1000000
+                   Dim vn = Issue(m, chq, 275)
                    Dim led = Q("select le_cod, le_tc, le_amt from ledger where le_vtyp='PO' and le_vn=" & vn & " order by le_sn")
                    Assert.Equal(2, led.Rows.Count)
                    Assert.Equal("V2OP", led.Rows(0)("le_cod").ToString())
@@ -366,7 +393,7 @@ Public Class PdcOutTests
                    Assert.Equal(275.0, CDbl(led.Rows(0)("le_amt")))
                    Assert.Equal("S001", led.Rows(1)("le_cod").ToString())
                    Assert.Equal("1", led.Rows(1)("le_tc").ToString().Trim())
-                   Dim r = RegisterRow(m, "V2Q1")
+                   Dim r = RegisterRow(m, chq)
                    Assert.Equal("V2 OUT BANK", r("BANK").ToString())
                    Assert.Equal(275.0, CDbl(r("LE_AMT")))
                    Assert.Equal("", r("LE_FLG").ToString().Trim())
@@ -378,7 +405,8 @@ Public Class PdcOutTests
         Ui.Run(Sub()
                    Dim m = Admin()
                    Bank()
-                   Issue(m, "V2Q2", 185)
+                   Dim chq = "V2R" & DateTime.Now.Ticks Mod 1000000
+                   Issue(m, chq, 185)
                    Dim f = OpenFrom(Of PDCReal)(m.PDCRealisationToolStripMenuItem)
                    f.OptOut.Checked = True
                    f.TxtBank.Text = "V2OB"
@@ -388,12 +416,12 @@ Public Class PdcOutTests
                    f.MskDtt.Value = New Date(2027, 3, 31)
                    f.BtnOk.PerformClick()
                    Dim t = CType(f.DgvPdc.DataSource, DataTable)
-                   Dim r = t.Rows.Cast(Of DataRow)().SingleOrDefault(Function(x) x("LE_RN").ToString() = "V2Q2")
+                   Dim r = t.Rows.Cast(Of DataRow)().SingleOrDefault(Function(x) x("LE_RN").ToString() = chq)
                    Assert.True(r IsNot Nothing, Dump(t))
                    r("Sel") = True
                    f.dtpdt.Value = m_Date
                    f.CmdSave.PerformClick()
-                   Dim pr = Q("select le_cod, le_tc, le_amt from ledger where le_vtyp='PR' and le_vn=(select le_vn from ledger where le_vtyp='PR' and le_rn='V2Q2' limit 1) order by le_sn")
+                   Dim pr = Q("select le_cod, le_tc, le_amt from ledger where le_vtyp='PR' and le_vn=(select le_vn from ledger where le_vtyp='PR' and le_rn='" & chq & "' limit 1) order by le_sn")
                    Assert.Equal(2, pr.Rows.Count)
                    Assert.Equal("V2OB", pr.Rows(0)("le_cod").ToString())
                    Assert.Equal("2", pr.Rows(0)("le_tc").ToString().Trim())
@@ -401,7 +429,7 @@ Public Class PdcOutTests
                    Assert.Equal("V2OP", pr.Rows(1)("le_cod").ToString())
                    Assert.Equal("1", pr.Rows(1)("le_tc").ToString().Trim())
                    f.Close()
-                   Assert.Equal("P", RegisterRow(m, "V2Q2")("LE_FLG").ToString().Trim())
+                   Assert.Equal("P", RegisterRow(m, chq)("LE_FLG").ToString().Trim())
                End Sub)
     End Sub
 
@@ -427,13 +455,14 @@ Public Class UnAdjRctTests
         Ui.Run(Sub()
                    Dim m = Admin()
                    Account("V2UC", "V2 UNADJ CUSTOMER", "SD")
-                   Dim vn = PostReceipt(m_Date, "V2UC", 333, "V2UR1")
+                   Dim ref = "V2U" & DateTime.Now.Ticks Mod 1000000
+                   Dim vn = PostReceipt(m_Date, "V2UC", 333, ref)
                    Dim f = OpenFrom(Of UnAdjRct)(m.UnadjustedReceiptToolStripMenuItem)
                    f.MskDtf.Value = New Date(2026, 4, 1)
                    f.MskDtt.Value = New Date(2027, 3, 31)
                    f.BtnOk.PerformClick()
                    Dim t = CType(GridSource(f), DataTable)
-                   Dim r = t.Rows.Cast(Of DataRow)().SingleOrDefault(Function(x) x("s_no").ToString() = "V2UR1")
+                   Dim r = t.Rows.Cast(Of DataRow)().SingleOrDefault(Function(x) x("s_no").ToString() = ref)
                    Assert.True(r IsNot Nothing, Dump(t))
                    Assert.Equal("Rv " & vn, r("s_vn").ToString())
                    Assert.StartsWith("V2 UNADJ CUSTOMER", UCase(r("s_des").ToString()))
