@@ -134,13 +134,6 @@ Partial Public Class MainFormOLD
         End If
     End Sub
 
-    ' from MainFormOLD.4.vb: Salesmanwise
-    Private Sub SalesSummaryToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalesSummaryToolStripMenuItem.Click
-        Dim M As New Salesmanwise
-        M.MdiParent = Me
-        M.Show()
-    End Sub
-
     ' from MainFormOLD.4.vb: SalRegDet
     Private Sub BillWiseSalesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BillWiseSalesToolStripMenuItem.Click
         Dim M As New SalRegDet
@@ -190,20 +183,6 @@ Partial Public Class MainFormOLD
         newiss.Show()
     End Sub
 
-    ' from MainFormOLD.5.vb: MthSalesNew
-    Private Sub Month_Wise_Sales_Click(sender As Object, e As EventArgs) Handles Month_Wise_Sales.Click
-        Dim New_Month_Wise_Sales As New MthSalesNew
-        New_Month_Wise_Sales.MdiParent = Me
-        New_Month_Wise_Sales.Show()
-    End Sub
-
-    ' from MainFormOLD.5.vb: GPCUS
-    Private Sub Customer_Wise_GP_Click(sender As Object, e As EventArgs) Handles Customer_Wise_GP.Click
-        Dim new_gp_cus_frm As New GPCUS()
-        new_gp_cus_frm.MdiParent = Me
-        new_gp_cus_frm.Show()
-    End Sub
-
     ' from MainFormOLD.5.vb: QuoteStatus
     Private Sub QuotStatus_Click(sender As Object, e As EventArgs) Handles QuotStatus.Click
         Dim n As New QuoteStatus()
@@ -214,13 +193,6 @@ Partial Public Class MainFormOLD
     ' from MainFormOLD.5.vb: DcRegister
     Private Sub dcreg_Click(sender As Object, e As EventArgs) Handles dcreg.Click
         Dim n As New DcRegister()
-        n.MdiParent = Me
-        n.Show()
-    End Sub
-
-    ' from MainFormOLD.5.vb: ProCusMthSales
-    Private Sub Productwise_Customerwise_Monthwise_Sales_Click(sender As Object, e As EventArgs) Handles Productwise_Customerwise_Monthwise_Sales.Click
-        Dim n As New ProCusMthSales()
         n.MdiParent = Me
         n.Show()
     End Sub
