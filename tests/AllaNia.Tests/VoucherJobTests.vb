@@ -470,4 +470,18 @@ Public Class UnAdjRctTests
                    f.Close()
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub Unadjusted_receipt_keeps_an_unknown_account_in_its_box()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Dim f = OpenFrom(Of UnAdjRct)(m.UnadjustedReceiptToolStripMenuItem)
+                   f.TxtCode.Text = "V2NOSUCH"
+                   Assert.True(Validate(f, "TxtCode_Validating", f.TxtCode))
+                   f.TxtCode.Text = "C001"
+                   Assert.False(Validate(f, "TxtCode_Validating", f.TxtCode))
+                   Assert.StartsWith("ALPHA STORES", f.LblAcnm.Text)
+                   f.Close()
+               End Sub)
+    End Sub
 End Class
