@@ -1,8 +1,9 @@
 Imports System.ComponentModel
 Imports allaNia
 
-''' <summary>The voucher screens of the Transactions menu that VoucherTests leaves out: each entered
-''' through its own screen as Mainform opens it, saved with CmdSave, read back from the ledger.</summary>
+''' <summary>The voucher screens that VoucherTests leaves out: each entered through its own screen
+''' as Mainform opens it, saved with CmdSave, read back from the ledger; the receipt screens and
+''' Contravou that only the ledger's drill-down opens, shown with the voucher it opened.</summary>
 Public Class VoucherJobTests
     ''' <summary>The voucher's ledger lines (code, side, amount) in line order.</summary>
     Private Shared Function Lines(vtyp As String, vn As Double) As DataTable
