@@ -673,3 +673,4 @@ Partial Public Class Mainform
     End Sub
 
 End Class
+End Namespace
