@@ -543,6 +543,12 @@ Partial Public Class MainFormOLD
         M.Show()
     End Sub
 
+    Private Sub SalesSummaryToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalesSummaryToolStripMenuItem.Click
+        Dim M As New Salesmanwise
+        M.MdiParent = Me
+        M.Show()
+    End Sub
+
     Private Sub BillWiseSalesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BillWiseSalesToolStripMenuItem.Click
         Dim M As New SalRegDet
         M.MdiParent = Me

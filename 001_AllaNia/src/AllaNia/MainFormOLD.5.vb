@@ -375,14 +375,50 @@ Partial Public Class MainFormOLD
         new_barcode_print.Show()
     End Sub
 
+    Private Sub Productwise_Customerwise_Monthwise_Sales_Click(sender As Object, e As EventArgs) Handles Productwise_Customerwise_Monthwise_Sales.Click
+        Dim n As New ProCusMthSales()
+        n.MdiParent = Me
+        n.Show()
+    End Sub
+
+    Private Sub Month_Wise_Sales_Click(sender As Object, e As EventArgs) Handles Month_Wise_Sales.Click
+        Dim New_Month_Wise_Sales As New MthSalesNew
+        New_Month_Wise_Sales.MdiParent = Me
+        New_Month_Wise_Sales.Show()
+    End Sub
+
+    Private Sub Customer_Wise_GP_Click(sender As Object, e As EventArgs) Handles Customer_Wise_GP.Click
+        Dim new_gp_cus_frm As New GPCUS()
+        new_gp_cus_frm.MdiParent = Me
+        new_gp_cus_frm.Show()
+    End Sub
+
+    Private Sub Quotation_Register_Click(sender As Object, e As EventArgs) Handles Quotation_Register.Click
+        Dim Newquotationreg As New QTNRegNew
+        Newquotationreg.MdiParent = Me
+        Newquotationreg.Show()
+    End Sub
+
     Private Sub Transfer_Register_Click(sender As Object, e As EventArgs) Handles Transfer_Register.Click
         Dim Newtranregfrm As New TfrRegisterNew
         Newtranregfrm.MdiParent = Me
         Newtranregfrm.Show()
     End Sub
 
+    Private Sub QuotStatus_Click(sender As Object, e As EventArgs) Handles QuotStatus.Click
+        Dim n As New QuoteStatus()
+        n.MdiParent = Me
+        n.Show()
+    End Sub
+
     Private Sub dcreg_Click(sender As Object, e As EventArgs) Handles dcreg.Click
         Dim n As New DcRegister()
+        n.MdiParent = Me
+        n.Show()
+    End Sub
+
+    Private Sub Quotation_Register_Detailed_Click(sender As Object, e As EventArgs) Handles Quotation_Register_Detailed.Click
+        Dim n As New QuotDetReg()
         n.MdiParent = Me
         n.Show()
     End Sub
@@ -395,24 +431,6 @@ Partial Public Class MainFormOLD
 
     Private Sub Transfer_Register_Detailed_Click(sender As Object, e As EventArgs) Handles Transfer_Register_Detailed.Click
         Dim n As New TfrRegDet()
-        n.MdiParent = Me
-        n.Show()
-    End Sub
-
-    Private Sub Quotation_Register_Click(sender As Object, e As EventArgs) Handles Quotation_Register.Click
-        Dim Newquotationreg As New QTNRegNew
-        Newquotationreg.MdiParent = Me
-        Newquotationreg.Show()
-    End Sub
-
-    Private Sub QuotStatus_Click(sender As Object, e As EventArgs) Handles QuotStatus.Click
-        Dim n As New QuoteStatus()
-        n.MdiParent = Me
-        n.Show()
-    End Sub
-
-    Private Sub Quotation_Register_Detailed_Click(sender As Object, e As EventArgs) Handles Quotation_Register_Detailed.Click
-        Dim n As New QuotDetReg()
         n.MdiParent = Me
         n.Show()
     End Sub
