@@ -1,7 +1,8 @@
 Imports allaNia
 
 ''' <summary>The sales registers (Inventory > Reports > Sales Reports) over bills that Billing saves on
-''' the working date: the product S2P1 sold, sent on a delivery note or transferred.</summary>
+''' the working date (the product S2P1 sold, sent on a delivery note or transferred), and over sales
+''' returns and quotations of that date.</summary>
 Public Class SalesRegisterTests
     ''' <summary>A pen S2P1 at 10 with stock at HO, sold to the sales account SALES.</summary>
     Private Shared Sub Seed()
@@ -49,6 +50,20 @@ Public Class SalesRegisterTests
         Next
         b.Close()
         Return r.Rows(0)
+    End Function
+
+    ''' <summary>Head table Hd's document No on the working date to C001 with a line of 2 S2 PEN at 10
+    ''' (a quotation with approval Flg), written into the tables QUOTE and CreditNote save into.</summary>
+    Private Shared Function Doc(hd As String, det As String, no As String, Optional flg As Integer = -1) As Long
+        Dim Srv As New DBService.DBService With {.Url = m_URL}
+        Dim dt = Format(m_Date, "yyyy-MM-dd")
+        If Q("select 1 from " & hd & " where sh_no = '" & no & "'").Rows.Count = 0 Then
+            For Each s In {"insert into " & hd & " (sh_no, sh_dt, sh_brcod, sh_cucod, sh_name, sh_rc, sh_amt, sh_disamt, sh_tax, sh_cess, sh_coi" & If(flg >= 0, ", sh_approvalflg", "") & ") values ('" & no & "', '" & dt & "', 'HO', 'C001', 'S2 PARTY', 'R01', 20, 0, 0, 0, 0" & If(flg >= 0, ", " & flg, "") & ")",
+                           "insert into " & det & " (sd_shid, sd_dt, sd_slno, sd_pc, sd_pn, sd_qty, sd_frq, sd_un, sd_bun, sd_srt, sd_amt, sd_disamt) select sh_id, sh_dt, 1, 'S2P1', 'S2 PEN', 2, 0, 1, 1, 10, 20, 0 from " & hd & " where sh_no = '" & no & "'"}
+                Assert.True(Srv.fbUPDAquery(m_Constring, s, "", ""), s)
+            Next
+        End If
+        Return CLng(Q("select sh_id from " & hd & " where sh_no = '" & no & "'").Rows(0)(0))
     End Function
 
     ''' <summary>The rows a register's grid is bound to, one "|"-joined string per row.</summary>
@@ -150,6 +165,85 @@ Public Class SalesRegisterTests
                    Dim f = OpenFrom(Of CancelledReport)(m.CancelledBillsToolStripMenuItem)
                    ShowDay(f.DtpFr, f.DtPto, f.BtnOk)
                    Assert.Contains(Shown(f), Function(x) x.Contains("|" & no & "|") AndAlso x.Contains("|20|"))
+                   f.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Sales_return_register_shows_a_return_and_its_lines()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Dim id = Doc("srethead", "sretdet", "S2R1")
+                   Dim f = OpenFrom(Of SalesRetRegisterNew)(m.SalesReturnRegisterToolStripMenuItem)
+                   ShowDay(f.DtpFr, f.DtPto, f.BtnOk)
+                   Dim h = Enumerable.Range(0, f.GridView1.DataRowCount).First(Function(i) CLng(f.GridView1.GetRowCellValue(i, "Id")) = id)
+                   Assert.Equal("S2R1", Trim(CStr(f.GridView1.GetRowCellValue(h, "BillNo"))))
+                   f.GridView1.FocusedRowHandle = h
+                   Call_(f, "GridView1_KeyDown", f.GridView1, New KeyEventArgs(Keys.Enter))
+                   Assert.Equal("S2P1|S2 PEN|2", String.Join("|", Shown(f).Single().Split("|"c).Take(3)))
+                   f.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Sales_return_detailed_register_shows_the_lines_of_a_return()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Doc("srethead", "sretdet", "S2R2")
+                   Dim f = OpenFrom(Of SRetRegDet)(m.SalesReturnDetailedRegisterToolStripMenuItem)
+                   ShowDay(f.DtpFr, f.DtPto, f.BtnOk)
+                   Assert.Contains(Shown(f), Function(x) x.StartsWith("S2R2|") AndAlso x.Contains("|S2P1|S2 PEN|2|"))
+                   f.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Quotation_register_shows_the_quotations_of_a_customer()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Dim id = Doc("quothead", "quotdet", "S2Q1", 0)
+                   Dim f = OpenFrom(Of QTNRegNew)(m.QuotationRegisterToolStripMenuItem)
+                   f.TxtCode.Text = "C001"
+                   ShowDay(f.DtpFr, f.DtPto, f.BtnOk)
+                   Dim h = Enumerable.Range(0, f.GridView1.DataRowCount).First(Function(i) CLng(f.GridView1.GetRowCellValue(i, "Id")) = id)
+                   Assert.Equal(20.0, CDbl(f.GridView1.GetRowCellValue(h, "Net")))
+                   f.GridView1.FocusedRowHandle = h
+                   Call_(f, "GridView1_KeyDown", f.GridView1, New KeyEventArgs(Keys.Enter))
+                   Assert.Equal("S2 PEN", Shown(f).Single().Split("|"c)(1))
+                   Call_(f, "LedView_KeyDown", f.LedView, New KeyEventArgs(Keys.Escape))
+                   f.TxtCode.Text = "S2NONE"
+                   f.BtnOk.PerformClick()
+                   Assert.Empty(Shown(f))
+                   f.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Quotation_detailed_register_shows_the_lines_of_a_quotation()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Doc("quothead", "quotdet", "S2Q2", 0)
+                   Dim f = OpenFrom(Of QuotDetReg)(m.ToolStripMenuquotdetreg)
+                   ShowDay(f.DtpFr, f.DtPto, f.BtnOk)
+                   Assert.Contains(Shown(f), Function(x) x.StartsWith("S2Q2|") AndAlso x.Contains("|S2P1|S2 PEN|2|"))
+                   f.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Quotation_status_shows_pending_and_closed_quotations_apart()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Doc("quothead", "quotdet", "S2Q3", 0)
+                   Doc("quothead", "quotdet", "S2Q4", 5)
+                   Dim f = OpenFrom(Of QuoteStatus)(m.QuotationStatusToolStripMenuItem)
+                   ShowDay(f.DtpFr, f.DtPto, f.BtnOk)
+                   Assert.Contains(Shown(f), Function(x) x.StartsWith("S2Q3|") AndAlso x.Contains("|Pending|"))
+                   Assert.DoesNotContain(Shown(f), Function(x) x.StartsWith("S2Q4|"))
+                   f.CmbOpt.SelectedIndex = 1
+                   f.BtnOk.PerformClick()
+                   Assert.Contains(Shown(f), Function(x) x.StartsWith("S2Q4|") AndAlso x.Contains("|Closed|"))
+                   Assert.DoesNotContain(Shown(f), Function(x) x.StartsWith("S2Q3|"))
                    f.Close()
                End Sub)
     End Sub
