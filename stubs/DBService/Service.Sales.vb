@@ -112,6 +112,14 @@ Partial Public Class DBService
                         "cash", B.Num("CashPaid"), "bal", B.Num("Balancetopay"), "cramt", B.Num("Cramt"), "sramt", B.Num("Sramt"), "srno", B.Text("Srno"), "ratetyp", B.Int("RateType"),
                         "ordno", B.Text("Orderno"), "orddt", SalesDate(B.Text("Orderdate")), "ohid", CLng(B.Num("Ohid")), "s1", B.Text("Ship1"), "s2", B.Text("Ship2"), "s3", B.Text("Ship3"),
                         "s4", B.Text("Ship4"), "rem", B.Text("Remark")))
+                    ' A bill belongs to the counter its user has open (CounterOpen), and keeps the offers given on it.
+                    If Btyp = 0 Then Run(Cn, "update salhead set sh_couid = (select max(ct_id) from counters where ct_usr = @usr and ct_closed = 0) where sh_id = @id", "usr", Usr, "id", Salid)
+                    For Each O As XmlData In SalesRows(Offerdet)
+                        If Btyp <> 0 OrElse O.Num("om_id") = 0 Then Continue For
+                        Run(Cn, "insert into saloffer (so_shid, so_omid, so_name, so_des, so_pmcod, so_oepmcod, so_typ, so_qty, so_amt) values (@shid, @omid, @nm, @des, @pc, @oe, @typ, @qty, @amt)",
+                            "shid", Salid, "omid", CLng(O.Num("om_id")), "nm", O.Text("om_name"), "des", O.Text("Description"), "pc", O.Text("om_pmcod"), "oe", O.Text("oe_pmcod"),
+                            "typ", O.Int("om_typ"), "qty", O.Num("Qty"), "amt", O.Num("Amount"))
+                    Next
                     Dim Sl As Integer = 0
                     ' The sales value of each line goes to its product's sales account.
                     Dim Post As New Dictionary(Of String, Double)(StringComparer.OrdinalIgnoreCase)
@@ -393,6 +401,51 @@ Partial Public Class DBService
         Return GetDataSet(sConnStr, "select h.sh_no, h.sh_dt, h.sh_brcod, h.sh_cucod as sh_tobrcod, h.sh_amt, " &
             "d.sd_slno, d.sd_pc, d.sd_pn, d.sd_qty / coalesce(nullif(d.sd_bun, 0), 1) as sd_qty, d.sd_srt, d.sd_amt " &
             "from tfrhead h join tfrdet d on d.sd_shid = h.sh_id where h.sh_no = @no and h.sh_brcod = @br order by d.sd_slno", "no", Trim(Billno), "br", Trim(Brcod))
+    End Function
+
+    ''' <summary>
+    ''' The offers that hold today for the lines of a bill (s: its grid as DataTable.WriteXml, rows of
+    ''' TRD_PC, TRD_QTY, TRD_SRT): each offer of the year's inventory catalog (offermas, offerlink) with
+    ''' the product of the bill it is linked to by code, brand, group or sub group (oe_pmcod), that
+    ''' product's quantity on the bill (oe_qty) and its rate (oe_srt).
+    ''' </summary>
+    Public Function fvGetBilloffers(ByVal sCons As String, ByVal s As String, ByVal BrCod As String) As DataSet
+        Dim Pc As New List(Of String), Qty As New List(Of Double), Srt As New List(Of Double)
+        Dim Cc As New List(Of String), Ig As New List(Of String), Sg As New List(Of String)
+        Dim Inv As Object
+        Using Cn As NpgsqlConnection = Connect(sCons)
+            For Each L As XmlData In SalesRows(s)
+                Dim P As DataTable = Fill(Cn, "select pm_cod, coalesce(pm_cc, '') as pm_cc, coalesce(pm_ig, '') as pm_ig, coalesce(pm_sg, '') as pm_sg from promas where pm_cod = @pc", "",
+                    New Object() {"pc", L.Text("TRD_PC")}).Tables(0)
+                If P.Rows.Count = 0 Then Continue For
+                Dim I As Integer = Pc.FindIndex(Function(X) String.Equals(X, CStr(P.Rows(0)("pm_cod")), StringComparison.OrdinalIgnoreCase))
+                If I >= 0 Then Qty(I) += L.Num("TRD_QTY") : Continue For
+                Pc.Add(CStr(P.Rows(0)("pm_cod"))) : Qty.Add(L.Num("TRD_QTY")) : Srt.Add(L.Num("TRD_SRT"))
+                Cc.Add(CStr(P.Rows(0)("pm_cc"))) : Ig.Add(CStr(P.Rows(0)("pm_ig"))) : Sg.Add(CStr(P.Rows(0)("pm_sg")))
+            Next
+        End Using
+        Using Cn As NpgsqlConnection = Connect("Initial Catalog=ALLANIAMAS")
+            Inv = Scalar(Cn, "select i_data from yearmas where yr_database = @ac and coalesce(i_data, '') <> '' limit 1", "ac", CatalogOf(sCons))
+        End Using
+        Return GetDataSet("Initial Catalog=" & CStr(If(Inv, "ALLANIAINV")),
+            "select o.om_id, o.om_name, o.om_pmcod, o.om_amt, o.om_qty, o.om_dis, o.om_typ, l.oe_pmcod, l.oe_qty, l.oe_srt from offermas o " &
+            "join offerlink k on k.ol_omid = o.om_id join unnest(@pc::text[], @qty::float8[], @srt::float8[], @cc::text[], @ig::text[], @sg::text[]) " &
+            "as l(oe_pmcod, oe_qty, oe_srt, pm_cc, pm_ig, pm_sg) on upper(k.ol_code) = upper(case o.om_ptyp when 1 then l.pm_cc when 2 then l.pm_ig when 3 then l.pm_sg else l.oe_pmcod end) " &
+            "where o.om_ptyp <> 4 and (o.om_dtf is null or o.om_dtf <= current_date) and (o.om_dtt is null or o.om_dtt >= current_date) order by o.om_id, l.oe_pmcod",
+            "pc", Pc.ToArray(), "qty", Qty.ToArray(), "srt", Srt.ToArray(), "cc", Cc.ToArray(), "ig", Ig.ToArray(), "sg", Sg.ToArray())
+    End Function
+
+    ''' <summary>The offers given on a saved bill (the TOFFER part of its print).</summary>
+    Public Function fvRptbillOFFER(ByVal sConnStr As String, ByVal Billno As String, ByVal BRCOD As String) As DataSet
+        Return GetDataSet(sConnStr, "select o.so_des as ""Description"", o.so_qty as ""Qty"", o.so_amt as ""Amount"", o.so_omid as om_id, o.so_name as om_name, o.so_pmcod as om_pmcod, " &
+            "o.so_oepmcod as oe_pmcod, o.so_typ as om_typ from saloffer o join salhead h on h.sh_id = o.so_shid where h.sh_no = @no and h.sh_brcod = @br order by o.so_id",
+            "no", Trim(Billno), "br", Trim(BRCOD))
+    End Function
+
+    ''' <summary>A saved bill's payments (the SODOX part of its print).</summary>
+    Public Function fvRptbill_PayPOS(ByVal sConnStr As String, ByVal Billno As String, ByVal Brcod As String, ByVal Typ As Integer) As DataSet
+        Return GetDataSet(sConnStr, "select c.cr_cod, m.ac_nm, c.cr_amt, c.cr_qty, c.cr_rate, c.cr_cardno from credit c join salhead h on h.sh_id = c.cr_shid " &
+            "left join acmas m on m.ac_cod = c.cr_cod where h.sh_no = @no and h.sh_brcod = @br order by c.cr_id", "no", Trim(Billno), "br", Trim(Brcod))
     End Function
 
     Private Shared Function SalesTxt(ByVal Row As XmlNode, ByVal Name As String) As String

@@ -172,7 +172,7 @@ Partial Public Class POSNEW
         Col("PAY_COD").Width = 70
         Col("PAY_COD").HeaderText = "Code"
         Col("PAY_COD").DisplayIndex = 0
-        Col("PAY_cod").ReadOnly = True
+        Col("PAY_COD").ReadOnly = True
 
         Col("PAY_NM").Width = 150
         Col("PAY_NM").HeaderText = "Description"
@@ -311,10 +311,10 @@ Partial Public Class POSNEW
         DgvOffer.ColumnHeadersDefaultCellStyle.ForeColor = Color.White
         DgvOffer.ReadOnly = True
         With DgvOffer.Columns
-            .Item("qty").Width = 60
+            .Item("Qty").Width = 60
             .Item("Amount").Width = 100
             .Item("Description").Width = 460
-            .Item("OM_ID").Visible = False
+            .Item("om_id").Visible = False
             .Item("oe_pmcod").Visible = False
             .Item("om_name").Visible = False
             .Item("om_pmcod").Visible = False

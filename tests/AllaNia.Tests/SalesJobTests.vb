@@ -1,0 +1,64 @@
+Imports allaNia
+
+''' <summary>The sales screens' jobs (issue 16): POS bills, offers, quotations, sales returns,
+''' delivery notes, transfers, their cancel and copy screens, the e-invoice copies and redeeming
+''' points. Codes start with S2 so no other test meets them.</summary>
+Public Class SalesJobTests
+    ''' <summary>Product code at rate with qty in stock at HO, sold to the sales account S2SALES.</summary>
+    Private Shared Sub Product(code As String, rate As Double, qty As Double)
+        T2.Account("S2SALES", "S2 SALES ACCOUNT", "SA")
+        Dim Srv As New DBService.DBService With {.Url = m_URL}
+        For Each s In {"insert into promas (pm_cod, pm_nm, pm_un, pm_srt, pm_mrp, pm_saaccod) select '" & code & "', 'ITEM " & code & "', 1, " & rate & ", " & rate & ", 'S2SALES' where not exists (select 1 from promas where pm_cod = '" & code & "')",
+                       "insert into stomas (st_cod, st_pmid, st_brcod, st_qty, st_nrt, st_srt, st_mrp) select '" & code & "', pm_id, 'HO', " & qty & ", " & rate / 2 & ", " & rate & ", " & rate & " from promas where pm_cod = '" & code & "' and not exists (select 1 from stomas where st_cod = '" & code & "')"}
+            Assert.True(Srv.fbUPDAquery(m_Constring, s, "", ""), s)
+        Next
+    End Sub
+
+    Private Shared Function Stock(code As String) As Double
+        Return CDbl(T2.Q("select sum(st_qty) from stomas where st_cod = '" & code & "' and st_brcod = 'HO'").Rows(0)(0))
+    End Function
+
+    ''' <summary>Closes the screens the test opened; a search a closing screen opens is closed too.</summary>
+    Private Shared Sub Close()
+        Ui.CloseModalForms = True
+        Try
+            CloseAll()
+        Finally
+            Ui.CloseModalForms = False
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub A_POS_bill_is_saved_with_its_counter()
+        Ui.Run(Sub()
+                   Dim m = T2.Admin()
+                   Product("S2POS", 20, 40)
+                   Dim c As New CounterOpen()
+                   c.Show()
+                   c.TxtOpb.Text = "100"
+                   c.BtnOpen.PerformClick()
+                   Ui.Until(Function() c.IsDisposed)
+                   Dim counter = m_couid
+                   Dim before = Stock("S2POS")
+                   Dim p = Screens.OpenFrom(Of POSNEW)(m.POSBillingToolStripMenuItem)
+                   p.TxtRc.Text = "R01"
+                   p.TxtPc.Text = "S2POS"
+                   T2.Call_(p, "TxtPc_Validating", p, New System.ComponentModel.CancelEventArgs())
+                   Application.DoEvents()
+                   Assert.Equal(20.0, Val(p.Lblnet.Text))
+                   T2.Call_(p, "BtnPayCash_Click", p, EventArgs.Empty)
+                   p.TxtCashPaid.Text = "20"
+                   Ui.CloseModalForms = True
+                   Try
+                       T2.Call_(p, "BtnCashOk_Click", p, EventArgs.Empty)
+                   Finally
+                       Ui.CloseModalForms = False
+                   End Try
+                   Assert.Equal(before - 1, Stock("S2POS"))
+                   Dim bill = T2.Q("select sh_amt, sh_couid from salhead h join saldet d on d.sd_shid = h.sh_id where d.sd_pc = 'S2POS' order by h.sh_id desc").Rows(0)
+                   Assert.Equal(20.0, CDbl(bill("sh_amt")))
+                   Assert.Equal(CDbl(counter), CDbl(bill("sh_couid")))
+                   Close()
+               End Sub)
+    End Sub
+End Class
