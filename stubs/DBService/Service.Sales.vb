@@ -448,6 +448,179 @@ Partial Public Class DBService
             "left join acmas m on m.ac_cod = c.cr_cod where h.sh_no = @no and h.sh_brcod = @br order by c.cr_id", "no", Trim(Billno), "br", Trim(Brcod))
     End Function
 
+    ''' <summary>
+    ''' Writes one line of a quotation or sales return (L: a TRD_ row of the screen's grid) into Det
+    ''' under head Shid, valued as a bill line is; Value gets its value after discount with its tax.
+    ''' The answer is the line's stock row (TRD_STID, else the product's first row in the branch).
+    ''' </summary>
+    Private Function SalesLine(ByVal Cn As NpgsqlConnection, ByVal Det As String, ByVal Shid As Long, ByVal Brcod As String, ByVal Brid As Long, ByVal Tc As String,
+            ByVal No As String, ByVal Dt As Date, ByVal Sl As Integer, ByVal L As XmlData, ByVal Odis As Double, ByVal Ftyp As Integer, ByVal Incl As Integer,
+            ByVal Decpos As Integer, ByRef Value As Double, ByRef Qty As Double, ByRef Acc As String) As Long
+        Dim P As DataRow = Fill(Cn, "select pm_id, pm_cod, pm_nm, coalesce(pm_un, 1) as pm_un, pm_uom, pm_crt, pm_wrt, pm_srt, pm_hsn, coalesce(nullif(pm_sraccod, ''), pm_saaccod, '') as pm_sraccod " &
+            "from promas where pm_cod = @pc", "", New Object() {"pc", L.Text("TRD_PC")}).Tables(0).Rows(0)
+        Dim Pmun As Double = If(CDbl(P("pm_un")) = 0, 1, CDbl(P("pm_un")))
+        Dim Bun As Double = If(L.Num("TRD_BUN") = 0, 1, L.Num("TRD_BUN"))
+        Qty = L.Num("TRD_QTY") * Bun
+        Dim Frq As Double = L.Num("TRD_FRQ") * Bun
+        Dim Tax As Double = L.Num("TRD_TAX")
+        Dim Srate As Double = L.Num("TRD_SRT") / Bun * Pmun
+        If Incl = 1 Then Srate = Math.Round(Srate / (100 + Tax) * 100, 2)
+        Dim Totval As Double = Math.Round(Srate * Qty / Pmun, Decpos)
+        Dim Idis As Double = Math.Round(Totval * (L.Num("TRD_DIS") + Odis) / 100, Decpos)
+        Dim Itax As Double = If(Ftyp = 2, 0, Math.Round((Totval - Idis) * Tax / 100, Decpos))
+        Dim Cess As Double = If(Ftyp = 2, 0, Math.Round((Totval - Idis) * L.Num("TRD_CESS") / 100, Decpos))
+        Dim Stid As Long = CLng(L.Num("TRD_STID"))
+        If Stid = 0 Then Stid = CLng(If(Scalar(Cn, "select st_id from stomas where st_cod = @pc and st_brcod = @br order by st_id limit 1", "pc", P("pm_cod"), "br", Brcod), 0L))
+        Run(Cn, "insert into " & Det & " (sd_shid, sd_brcod, sd_brid, sd_tc, sd_no, sd_dt, sd_slno, sd_pc, sd_pmid, sd_pn, sd_des, sd_stid, sd_qty, sd_frq, sd_un, sd_bun, sd_uom, " &
+            "sd_srt, sd_mrp, sd_crt, sd_wrt, sd_retrate, sd_lcost, sd_amt, sd_disper, sd_disamt, sd_odis, sd_stper, sd_taxamt, sd_sgstamt, sd_cgstamt, sd_igstamt, sd_cess, sd_cess2, sd_cessamt, sd_hsn) " &
+            "values (@shid, @br, @brid, @tc, @no, @dt, @sl, @pc, @pmid, @pn, @des, @stid, @qty, @frq, @un, @bun, @uom, @srt, @mrp, @crt, @wrt, @ret, @lcost, @amt, @disper, @disamt, @odis, " &
+            "@stper, @tax, @sgst, @cgst, @igst, @cess, @cess2, @cessamt, @hsn)",
+            "shid", Shid, "br", Brcod, "brid", Brid, "tc", Tc, "no", No, "dt", Dt, "sl", Sl, "pc", P("pm_cod"), "pmid", CLng(P("pm_id")),
+            "pn", If(L.Text("PM_NM") = "", P("pm_nm"), L.Text("PM_NM")), "des", L.Text("TRD_DES"), "stid", Stid, "qty", Qty, "frq", Frq, "un", Pmun, "bun", Bun,
+            "uom", If(L.Text("TRD_UOM") = "", P("pm_uom"), L.Text("TRD_UOM")), "srt", Srate, "mrp", L.Num("TRD_MRP"), "crt", P("pm_crt"), "wrt", P("pm_wrt"), "ret", P("pm_srt"),
+            "lcost", L.Num("TRD_NRT"), "amt", Totval, "disper", L.Num("TRD_DIS"), "disamt", Idis, "odis", Odis, "stper", Tax, "tax", Itax,
+            "sgst", If(Ftyp = 0, Itax / 2, 0.0), "cgst", If(Ftyp = 0, Itax / 2, 0.0), "igst", If(Ftyp = 0, 0.0, Itax), "cess", L.Num("TRD_CESS"), "cess2", L.Num("TRD_CESS2"),
+            "cessamt", Cess, "hsn", P("pm_hsn"))
+        Qty += Frq
+        Value = Totval - Idis + Itax + Cess
+        Acc = CStr(P("pm_sraccod"))
+        Return Stid
+    End Function
+
+    ''' <summary>
+    ''' Saves a quotation of QUOTE (Ts: a serialised ClassBilling; Orddet: its lines, rows of TRD_*
+    ''' with the head's TRH_NOTES, TRH_CURCOD, TRH_CURRATE, TRH_CURNAME, TRH_EXPORT, TRH_DECPOS): a new
+    ''' one numbered by the branch's br_quot, or, when Billno names one still open, that one again
+    ''' with its new lines. The answer is the quotation number, or a text starting with Error.
+    ''' </summary>
+    Public Function fsUpdateQUOTE(ByRef Ts As String, ByVal sCons As String, ByVal DT As String, ByVal Usr As String, ByVal Decpos As Integer, ByVal Incl As Integer, ByVal Orddet As String, ByVal AddlessDet As String, ByVal wusr As String, ByVal wpwd As String) As String
+        Try
+            Dim B As New XmlData(Ts)
+            Dim Brcod As String = B.Text("Brcod")
+            Dim Lines As List(Of XmlData) = SalesRows(Orddet).FindAll(Function(X) X.Text("TRD_PC") <> "")
+            If Lines.Count = 0 Then Return "Error No items"
+            Dim H As XmlData = Lines(0)
+            Using Cn As NpgsqlConnection = Connect(sCons)
+                Using Tr As NpgsqlTransaction = Cn.BeginTransaction()
+                    Dim Br As DataRow = Fill(Cn, "select br_id, coalesce(br_prefix, '') as br_prefix, coalesce(br_quot, 0) as br_quot from brmas where br_cod = @br for update", "",
+                        New Object() {"br", Brcod}).Tables(0).Rows(0)
+                    Dim Brid As Long = CLng(Br("br_id"))
+                    Dim Billno As String = B.Text("Billno")
+                    Dim Qdt As Date = Date.ParseExact(DT, "yyyy-MM-dd", CultureInfo.InvariantCulture)
+                    Dim Shid As Long
+                    If Billno <> "" Then
+                        Dim Old As Object = Scalar(Cn, "select sh_id from quothead where sh_no = @no and sh_brcod = @br and coalesce(sh_approvalflg, 0) = 0", "no", Billno, "br", Brcod)
+                        If Old Is Nothing Then Return "Error Quotation " & Billno & " not found or closed"
+                        Shid = CLng(Old)
+                        Run(Cn, "delete from quotdet where sd_shid = @id", "id", Shid)
+                    Else
+                        Dim Seq As Double = CDbl(Br("br_quot")) + 1
+                        Billno = Trim(CStr(Br("br_prefix"))) & Seq.ToString(CultureInfo.InvariantCulture)
+                        Run(Cn, "update brmas set br_quot = @seq where br_id = @id", "seq", Seq, "id", Brid)
+                        Shid = CLng(Scalar(Cn, "insert into quothead (sh_no, sh_brcod, sh_brid, sh_dt, sh_tc, sh_typ) values (@no, @br, @brid, @dt, '53', 0) returning sh_id",
+                            "no", Billno, "br", Brcod, "brid", Brid, "dt", Qdt))
+                    End If
+                    Run(Cn, "update quothead set sh_cucod = @cucod, sh_cuid = @cuid, sh_name = @name, sh_rc = @rc, sh_usr = @usr, sh_amt = @amt, sh_disamt = @disamt, sh_disper = @disper, " &
+                        "sh_tax = @tax, sh_cess = @cess, sh_cess2 = @cess2, sh_add = @add, sh_ratetyp = @ratetyp, sh_ordno = @ordno, sh_orddt = @orddt, sh_ohid = @ohid, sh_ship1 = @s1, " &
+                        "sh_ship2 = @s2, sh_ship3 = @s3, sh_rem = @rem, sh_nar = @nar, sh_notes = @notes, sh_export = @export, sh_curcod = @curcod, sh_currate = @currate, " &
+                        "sh_curname = @curname, sh_decpos = @decpos where sh_id = @id",
+                        "cucod", B.Text("Crcode"), "cuid", CLng(B.Num("Cuid")), "name", B.Text("Cuname"), "rc", B.Text("Rc"), "usr", Usr, "amt", B.Num("Tot"),
+                        "disamt", B.Num("Tdisamt"), "disper", B.Num("Odis"), "tax", B.Num("Taxamt"), "cess", B.Num("Cess"), "cess2", B.Num("Cess2"), "add", B.Num("Addless"),
+                        "ratetyp", B.Int("RateType"), "ordno", B.Text("Orderno"), "orddt", SalesDate(B.Text("Orderdate")), "ohid", CLng(B.Num("Ohid")), "s1", B.Text("Ship1"),
+                        "s2", B.Text("Ship2"), "s3", B.Text("Ship3"), "rem", B.Text("Remark"), "nar", B.Text("Nar"), "notes", H.Text("TRH_NOTES"), "export", H.Int("TRH_EXPORT"),
+                        "curcod", H.Text("TRH_CURCOD"), "currate", H.Num("TRH_CURRATE"), "curname", H.Text("TRH_CURNAME"), "decpos", H.Int("TRH_DECPOS"), "id", Shid)
+                    Dim Sl As Integer = 0
+                    For Each L As XmlData In Lines
+                        Sl += 1
+                        Dim V As Double, Q As Double, Acc As String = ""
+                        SalesLine(Cn, "quotdet", Shid, Brcod, Brid, "53", Billno, Qdt, Sl, L, B.Num("Odis"), If(H.Int("TRH_EXPORT") = 1, 2, B.Int("Ftyp")), Incl, Decpos, V, Q, Acc)
+                        Run(Cn, "update quotdet set sd_rem2 = @r2, sd_rem3 = @r3 where sd_shid = @id and sd_slno = @sl", "r2", L.Text("TRD_REM2"), "r3", L.Text("TRD_REM3"), "id", Shid, "sl", Sl)
+                    Next
+                    Tr.Commit()
+                    Return Billno
+                End Using
+            End Using
+        Catch ex As Exception
+            Console.Error.WriteLine("fsUpdateQUOTE: " & ex.Message)
+            Return "Error " & ex.Message
+        End Try
+    End Function
+
+    ''' <summary>A quotation's head on each of its lines, for QUOTE's Edit and Revise.</summary>
+    Public Function fvGetQUOTFOREDIT(ByVal Scon As String, ByVal Billno As String, ByVal BRCOD As String, ByVal wusr As String, ByVal Wpwd As String) As DataSet
+        Return GetDataSet(Scon, "select h.*, d.* from quothead h join quotdet d on d.sd_shid = h.sh_id where h.sh_no = @no and h.sh_brcod = @br order by d.sd_slno",
+            "no", Trim(Billno), "br", Trim(BRCOD))
+    End Function
+
+    ''' <summary>
+    ''' Saves a sales return of CreditNote (Ts: a serialised ClassBilling; Orddet: its lines, rows of
+    ''' TRD_* with TRD_SHID/TRD_SDID the bill line returned), numbered by the branch's br_sretno: the
+    ''' stock comes back into its stomas rows and the return is posted as a sales return voucher '07'
+    ''' (the products' return accounts debited, the party credited). The answer is the return's
+    ''' number, or a text starting with Error.
+    ''' </summary>
+    Public Function fsUpdateSalesreturn(ByRef Ts As String, ByVal sCons As String, ByVal DT As String, ByVal Refdt As String, ByVal Usr As String, ByVal Decpos As Integer, ByVal acpro As String, ByVal acebasepro As String, ByVal Orddet As String, ByVal wusr As String, ByVal wpwd As String) As String
+        Try
+            Dim B As New XmlData(Ts)
+            Dim Brcod As String = B.Text("Brcod")
+            Dim Lines As List(Of XmlData) = SalesRows(Orddet).FindAll(Function(X) X.Text("TRD_PC") <> "")
+            If Lines.Count = 0 Then Return "Error No items"
+            Dim Rdt As Date = Date.ParseExact(DT, "yyyy-MM-dd", CultureInfo.InvariantCulture)
+            Using Cn As NpgsqlConnection = Connect(sCons)
+                Using Tr As NpgsqlTransaction = Cn.BeginTransaction()
+                    Dim Br As DataRow = Fill(Cn, "select br_id, coalesce(br_prefix, '') as br_prefix, coalesce(br_sretno, 0) as br_sretno from brmas where br_cod = @br for update", "",
+                        New Object() {"br", Brcod}).Tables(0).Rows(0)
+                    Dim Brid As Long = CLng(Br("br_id"))
+                    Dim Seq As Double = CDbl(Br("br_sretno")) + 1
+                    Dim Srno As String = Trim(CStr(Br("br_prefix"))) & Seq.ToString(CultureInfo.InvariantCulture)
+                    Run(Cn, "update brmas set br_sretno = @seq where br_id = @id", "seq", Seq, "id", Brid)
+                    Dim Shid As Long = CLng(Scalar(Cn, "insert into srethead (sh_no, sh_brcod, sh_brid, sh_dt, sh_tc, sh_typ, sh_cucod, sh_cuid, sh_name, sh_rc, sh_usr, sh_amt, sh_disamt, " &
+                        "sh_tax, sh_cess, sh_cess2, sh_coi, sh_offerdis, sh_ordno, sh_refdt, sh_rem) values (@no, @br, @brid, @dt, '54', @typ, @cucod, @cuid, @name, @rc, @usr, @amt, @disamt, " &
+                        "@tax, @cess, @cess2, @coi, @offerdis, @ordno, @refdt, @rem) returning sh_id",
+                        "no", Srno, "br", Brcod, "brid", Brid, "dt", Rdt, "typ", B.Int("Billtype"), "cucod", B.Text("Crcode"), "cuid", CLng(B.Num("Cuid")), "name", B.Text("Cuname"),
+                        "rc", B.Text("Rc"), "usr", Usr, "amt", B.Num("Tot"), "disamt", B.Num("Tdisamt"), "tax", B.Num("Taxamt"), "cess", B.Num("Cess"), "cess2", B.Num("Cess2"),
+                        "coi", B.Num("Coiamt"), "offerdis", B.Num("Offerdis"), "ordno", B.Text("Orderno"), "refdt", SalesDate(Refdt), "rem", B.Text("Remark")))
+                    Dim Post As New Dictionary(Of String, Double)(StringComparer.OrdinalIgnoreCase)
+                    Dim Sl As Integer = 0
+                    For Each L As XmlData In Lines
+                        Sl += 1
+                        Dim V As Double, Q As Double, Acc As String = ""
+                        Dim Stid As Long = SalesLine(Cn, "sretdet", Shid, Brcod, Brid, "54", Srno, Rdt, Sl, L, 0, B.Int("Ftyp"), 0, Decpos, V, Q, Acc)
+                        Run(Cn, "update sretdet set sd_salshid = @sh, sd_salsdid = @sd where sd_shid = @id and sd_slno = @sl",
+                            "sh", CLng(L.Num("TRD_SHID")), "sd", CLng(L.Num("TRD_SDID")), "id", Shid, "sl", Sl)
+                        If Stid <> 0 Then Run(Cn, "update stomas set st_qty = coalesce(st_qty, 0) + @q where st_id = @id", "q", Q, "id", Stid)
+                        If Not Post.ContainsKey(Acc) Then Post(Acc) = 0
+                        Post(Acc) += V
+                    Next
+                    Dim Vn As Double = CDbl(Scalar(Cn, "select coalesce(max(le_vn), 0) + 1 from ledger where le_vtyp = '07'"))
+                    Dim Party As String = B.Text("Crcode")
+                    Dim Sn As Integer = 0, Tot As Double = 0
+                    For Each Kv As KeyValuePair(Of String, Double) In Post
+                        Sn += 1
+                        AddLedger(Cn, "07", Vn, Sn, Rdt, Kv.Key, SalesAcid(Cn, Kv.Key), "1", Kv.Value, Srno, B.Text("Remark"), Rdt, Nothing, "", Nothing, "", "", Nothing, Brcod, Brid, B.Text("Rc"), Party, SalesAcid(Cn, Party))
+                        Tot += Kv.Value
+                    Next
+                    Sn += 1
+                    AddLedger(Cn, "07", Vn, Sn, Rdt, Party, SalesAcid(Cn, Party), "2", Tot, Srno, B.Text("Remark"), Rdt, Nothing, "", Nothing, "", "", Nothing, Brcod, Brid, B.Text("Rc"), "", Nothing)
+                    Tr.Commit()
+                    Return Srno
+                End Using
+            End Using
+        Catch ex As Exception
+            Console.Error.WriteLine("fsUpdateSalesreturn: " & ex.Message)
+            Return "Error " & ex.Message
+        End Try
+    End Function
+
+    ''' <summary>A sales bill's lines with its head and what of each is left to return (CreditNote's recall of a bill).</summary>
+    Public Function fvGetrecallBillFORSRT(ByVal sc As String, ByVal sBillno As String, ByVal sBrcod As String) As DataSet
+        Return GetDataSet(sc, "select h.sh_id, h.SH_CUCOD, h.SH_DISPER, h.SH_DT, h.SH_FLG, h.SH_RATETYP, d.sd_id, d.SD_PC, d.SD_PN, d.SD_TC, d.SD_QTY - coalesce((select sum(r.sd_qty) " &
+            "from sretdet r where r.sd_salsdid = d.sd_id), 0) as SD_QTY, d.SD_FRQ, d.SD_BUN, d.SD_UN, d.SD_UOM, d.SD_SRT, d.SD_MRP, d.SD_AMT, d.SD_DISPER, d.SD_DISAMT, d.SD_STPER, " &
+            "d.SD_TAXAMT, d.SD_CESS, d.SD_CESS2, d.SD_CESSAMT, d.SD_LCOST, d.SD_STID, 0 as SD_promodisper, p.PM_BARCODE, h.sh_amt as p_billamt, '' as p_lmcod, 0 as p_lmid, " &
+            "0 as p_pointamt from salhead h join saldet d on d.sd_shid = h.sh_id left join promas p on p.pm_id = d.sd_pmid " &
+            "where h.sh_no = @no and h.sh_brcod = @br and coalesce(h.sh_flg, '') <> 'C' order by d.sd_slno", "no", Trim(sBillno), "br", Trim(sBrcod))
+    End Function
+
     Private Shared Function SalesTxt(ByVal Row As XmlNode, ByVal Name As String) As String
         For Each C As XmlNode In Row.ChildNodes
             If String.Equals(C.LocalName, Name, StringComparison.OrdinalIgnoreCase) Then Return Trim(C.InnerText)

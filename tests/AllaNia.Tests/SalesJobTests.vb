@@ -61,4 +61,51 @@ Public Class SalesJobTests
                    Close()
                End Sub)
     End Sub
+    ''' <summary>Answers the next InputBox with text (a timer finds it once it is shown).</summary>
+    Private Shared Sub Answer(text As String)
+        Dim t As New System.Windows.Forms.Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms
+                                   If f.Modal AndAlso f.Controls.OfType(Of TextBox)().Any() Then
+                                       t.Stop()
+                                       f.Controls.OfType(Of TextBox)().First().Text = text
+                                       f.Controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "OK").PerformClick()
+                                       Exit For
+                                   End If
+                               Next
+                           End Sub
+        t.Start()
+    End Sub
+
+    <Fact>
+    Public Sub A_quotation_is_saved_and_loaded_again()
+        Ui.Run(Sub()
+                   Dim m = T2.Admin()
+                   Product("S2QT", 15, 10)
+                   Dim q = Screens.OpenFrom(Of QUOTE)(m.QuotationToolStripMenuItem)
+                   q.TxtRc.Text = "R01"
+                   Screens.Validate(q, "TxtRc_Validating")
+                   q.TxtCrCode.Text = "C001"
+                   Screens.Validate(q, "TxtCrCode_Validating")
+                   T2.Cell(q.KtFlex1, 1, 1, "S2QT")
+                   T2.Cell(q.KtFlex1, 1, 3, "4")
+                   T2.Call_(q, "Calc_Total")
+                   Assert.Equal(60.0, Val(q.LblNet.Text))
+                   Ui.CloseModalForms = True
+                   Try
+                       q.BtnPrint.PerformClick()
+                   Finally
+                       Ui.CloseModalForms = False
+                   End Try
+                   Dim no = Screens.Scalar("select sh_no from quothead h join quotdet d on d.sd_shid = h.sh_id where d.sd_pc = 'S2QT' order by h.sh_id desc")
+                   Assert.NotNull(no)
+                   Assert.Equal("60", Screens.Scalar("select sh_amt from quothead where sh_no = '" & no & "' and sh_brcod = 'HO'"))
+                   Answer(no)
+                   q.BtnEdit.PerformClick()
+                   Assert.Equal("S2QT", q.KtFlex1.TextMatrix(1, 1))
+                   Assert.Equal(4.0, Val(q.KtFlex1.TextMatrix(1, 3)))
+                   Assert.Equal("C001", q.TxtCrCode.Text)
+                   Close()
+               End Sub)
+    End Sub
 End Class

@@ -101,7 +101,7 @@ Partial Public Class QUOTE
     ''' <summary>
     ''' Also called directly from the key handler with Nothing as its arguments.
     ''' </summary>
-    Private Sub KtFlex1_KtValidate(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub KtFlex1_KtValidate(ByVal sender As Object, ByVal e As System.EventArgs) Handles KtFlex1.KtValidate
         Dim dtNew As New DataTable
 
         If KtFlex1.Col = 1 Then

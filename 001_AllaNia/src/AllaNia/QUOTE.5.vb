@@ -24,7 +24,7 @@ Partial Public Class QUOTE
         ' Column 8 is cleared first so that a row with no special rate for this branch keeps no
         ' discount from an earlier pass. A nonzero column 21 rate is put back into column 6 before
         ' the special rate is looked up.
-        For CntRow As Int32 = 0 To KtFlex1.Rows
+        For CntRow As Int32 = 0 To KtFlex1.Rows - 1
             KtFlex1.TextMatrix(CntRow, 8) = 0
             If Module1.rnull(KtFlex1.TextMatrix(CntRow, 21)) <> 0 Then KtFlex1.TextMatrix(CntRow, 6) = Module1.rnull(KtFlex1.TextMatrix(CntRow, 21))
             specrate.Clear()
@@ -35,6 +35,9 @@ Partial Public Class QUOTE
                 If Module1.rnull(dr("sr_rate")) <> 0 Then KtFlex1.TextMatrix(CntRow, 6) = Module1.rnull(dr("sr_rate"))
                 KtFlex1.TextMatrix(CntRow, 8) = Module1.rnull(dr("sr_dis"))
             Next
+        Next
+        For Each C As String In New String() {"Description", "qty", "Amount", "OM_ID", "oe_pmcod", "om_name", "om_pmcod", "om_amt", "om_qty", "om_dis", "om_typ", "oe_qty", "oe_srt"}
+            If Not OfferDt3.Columns.Contains(C) Then OfferDt3.Columns.Add(New DataColumn(C, GetType(String)))
         Next
 
         For Each dr1 As DataRow In OfferDt2.Rows
