@@ -621,6 +621,20 @@ Partial Public Class DBService
             "where h.sh_no = @no and h.sh_brcod = @br and coalesce(h.sh_flg, '') <> 'C' order by d.sd_slno", "no", Trim(sBillno), "br", Trim(sBrcod))
     End Function
 
+    ''' <summary>A saved sales return's lines with its head, for its print (CreditNote's View_Bill).</summary>
+    Public Function fvRptSalesreturn(ByVal sConnStr As String, ByVal Billno As String, ByVal Brcod As String, ByVal Typ As Integer, ByVal WUSR As String, ByVal WPWD As String) As DataSet
+        Return GetDataSet(sConnStr, "select h.sh_no, h.sh_dt, h.sh_cucod, h.sh_name, h.sh_rc, h.sh_ordno, h.sh_amt, h.sh_disamt, h.sh_tax, " &
+            "d.sd_slno, d.sd_pc, d.sd_pn, d.sd_qty / coalesce(nullif(d.sd_bun, 0), 1) as sd_qty, d.sd_srt, d.sd_amt, d.sd_disamt, d.sd_stper, d.sd_taxamt " &
+            "from srethead h join sretdet d on d.sd_shid = h.sh_id where h.sh_no = @no and h.sh_brcod = @br order by d.sd_slno", "no", Trim(Billno), "br", Trim(Brcod))
+    End Function
+
+    ''' <summary>A saved quotation's lines with its head, for its print (QUOTE's View_Bill).</summary>
+    Public Function fvRptQUOTE(ByVal sConnStr As String, ByVal Billno As String, ByVal Brcod As String, ByVal Typ As Integer, ByVal wusr As String, ByVal wpwd As String) As DataSet
+        Return GetDataSet(sConnStr, "select h.sh_no, h.sh_dt, h.sh_cucod, h.sh_name, h.sh_rc, h.sh_notes, h.sh_amt, h.sh_disamt, h.sh_tax, " &
+            "d.sd_slno, d.sd_pc, d.sd_pn, d.sd_qty / coalesce(nullif(d.sd_bun, 0), 1) as sd_qty, d.sd_srt, d.sd_amt, d.sd_disamt, d.sd_stper, d.sd_taxamt, d.sd_rem2, d.sd_rem3 " &
+            "from quothead h join quotdet d on d.sd_shid = h.sh_id where h.sh_no = @no and h.sh_brcod = @br order by d.sd_slno", "no", Trim(Billno), "br", Trim(Brcod))
+    End Function
+
     Private Shared Function SalesTxt(ByVal Row As XmlNode, ByVal Name As String) As String
         For Each C As XmlNode In Row.ChildNodes
             If String.Equals(C.LocalName, Name, StringComparison.OrdinalIgnoreCase) Then Return Trim(C.InnerText)

@@ -108,4 +108,44 @@ Public Class SalesJobTests
                    Close()
                End Sub)
     End Sub
+
+    ''' <summary>A sales bill of qty of product code at rate to C001, saved through the program's ClassBillingFn as Billing saves it; its number.</summary>
+    Private Shared Function Bill(code As String, qty As Double, rate As Double) As String
+        Dim b As New ClassBilling With {.Billtype = 0, .Brcod = "HO", .Crcode = "C001", .Rc = "R01", .Tot = qty * rate, .Netamt = qty * rate, .BillDate = m_Date,
+                                        .Orddet = "<NewDataSet><Table><TRD_PC>" & code & "</TRD_PC><TRD_QTY>" & qty & "</TRD_QTY><TRD_BUN>1</TRD_BUN><TRD_SRT>" & rate & "</TRD_SRT></Table></NewDataSet>",
+                                        .Paydet = "", .Offerdet = "", .AddLessDet = ""}
+        Dim msg As String = ""
+        Call New ClassBillingFn().UpdateOFFERBill(b, msg)
+        Assert.True(b.Billno <> "", msg)
+        Return b.Billno
+    End Function
+
+    <Fact>
+    Public Sub A_sales_return_of_a_bill_is_saved_and_brings_the_stock_back()
+        Ui.Run(Sub()
+                   Dim m = T2.Admin()
+                   Product("S2RT", 10, 20)
+                   Dim no = Bill("S2RT", 3, 10)
+                   Dim before = Stock("S2RT")
+                   Dim c = Screens.OpenFrom(Of CreditNote)(m.SalesReturnToolStripMenuItem)
+                   c.TxtCrCode.Text = "C001"
+                   Screens.Validate(c, "TxtCrCode_Validating")
+                   c.txtorderno.Text = no
+                   c.BtnSrt.PerformClick()
+                   Assert.Equal("S2RT", c.KtFlex1.TextMatrix(1, 1))
+                   c.KtFlex1.TextMatrix(1, 3) = "1"
+                   c.TxtRc.Text = "R01"
+                   T2.Call_(c, "Calc_Total")
+                   Assert.Equal(10.0, Val(c.LblNet.Text))
+                   Ui.CloseModalForms = True
+                   Try
+                       c.BtnPrint.PerformClick()
+                   Finally
+                       Ui.CloseModalForms = False
+                   End Try
+                   Assert.Equal(before + 1, Stock("S2RT"))
+                   Assert.Equal("10", Screens.Scalar("select h.sh_amt from srethead h join sretdet d on d.sd_shid = h.sh_id where d.sd_pc = 'S2RT' order by h.sh_id desc"))
+                   Close()
+               End Sub)
+    End Sub
 End Class

@@ -63,7 +63,7 @@ Partial Public Class CreditNote
 
     End Sub
 
-    Private Sub BtnSrt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnSrt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSrt.Click
         Dim Dt As DataTable = New DataTable
         Dim DS As DataSet = New DataSet
         Srv.Url = m_URL
