@@ -635,6 +635,43 @@ Partial Public Class DBService
             "from quothead h join quotdet d on d.sd_shid = h.sh_id where h.sh_no = @no and h.sh_brcod = @br order by d.sd_slno", "no", Trim(Billno), "br", Trim(Brcod))
     End Function
 
+    ''' <summary>
+    ''' The head of branch transfer sBillno of branch sBrcod that is not cancelled (sh_id, sh_dt,
+    ''' sh_crcode the branch it went to, sh_cunm, sh_tot, sh_taxamt, sh_netamt), for Transfer Cancel.
+    ''' </summary>
+    Public Function fvGetTFRBillHead(ByVal sCons As String, ByVal sBillno As String, ByVal sType As String, ByVal sBrcod As String, ByVal wusr As String, ByVal wpwd As String) As DataSet
+        Return GetDataSet(sCons, "select sh_id, sh_no, sh_dt, sh_cucod as sh_crcode, sh_name as sh_cunm, sh_amt as sh_tot, sh_tax as sh_taxamt, " &
+            "coalesce(sh_amt, 0) - coalesce(sh_disamt, 0) + coalesce(sh_tax, 0) + coalesce(sh_cess, 0) + coalesce(sh_coi, 0) as sh_netamt " &
+            "from tfrhead where sh_no = @no and sh_brcod = @br and coalesce(sh_flg, '') <> 'C'", "no", Trim(sBillno), "br", Trim(sBrcod))
+    End Function
+
+    ''' <summary>
+    ''' Cancels branch transfer sBillno (id DSalid) of branch sBrcod: it is flagged 'C', and its stock
+    ''' goes back to its stomas rows and out of the branch it was sent to. The answer is the message
+    ''' the screen shows.
+    ''' </summary>
+    Public Function fsCancelTFRBill(ByVal sCons As String, ByVal sBillno As String, ByVal sTyp As String, ByVal sBrcod As String, ByVal SUser As String, ByVal DSalid As Double, ByVal sBdt As String, ByVal acbase As String, ByVal wusr As String, ByVal wpwd As String) As String
+        Try
+            Using Cn As NpgsqlConnection = Connect(sCons)
+                Using Tr As NpgsqlTransaction = Cn.BeginTransaction()
+                    Dim Id As Long = CLng(DSalid)
+                    Dim Tobr As Object = Scalar(Cn, "update tfrhead set sh_flg = 'C', sh_rem = trim(coalesce(sh_rem, '') || ' Cancelled by ' || @usr) " &
+                        "where sh_id = @id and sh_no = @no and sh_brcod = @br and coalesce(sh_flg, '') <> 'C' returning sh_cucod", "usr", SUser, "id", Id, "no", Trim(sBillno), "br", Trim(sBrcod))
+                    If Tobr Is Nothing Then Return "Transfer not found"
+                    Run(Cn, "update stomas set st_qty = coalesce(st_qty, 0) + d.q from (select sd_stid, sum(coalesce(sd_qty, 0) + coalesce(sd_frq, 0)) as q from tfrdet " &
+                        "where sd_shid = @id group by sd_stid) d where stomas.st_id = d.sd_stid", "id", Id)
+                    Run(Cn, "update stomas set st_qty = coalesce(st_qty, 0) - d.q from (select sd_pc, sum(coalesce(sd_qty, 0) + coalesce(sd_frq, 0)) as q from tfrdet " &
+                        "where sd_shid = @id group by sd_pc) d where stomas.st_id = (select min(s.st_id) from stomas s where s.st_cod = d.sd_pc and s.st_brcod = @to)", "id", Id, "to", Tobr)
+                    Tr.Commit()
+                End Using
+            End Using
+            Return "Transfer Cancelled"
+        Catch ex As Exception
+            Console.Error.WriteLine("fsCancelTFRBill: " & ex.Message)
+            Return ex.Message
+        End Try
+    End Function
+
     Private Shared Function SalesTxt(ByVal Row As XmlNode, ByVal Name As String) As String
         For Each C As XmlNode In Row.ChildNodes
             If String.Equals(C.LocalName, Name, StringComparison.OrdinalIgnoreCase) Then Return Trim(C.InnerText)

@@ -148,4 +148,61 @@ Public Class SalesJobTests
                    Close()
                End Sub)
     End Sub
+
+    ''' <summary>A branch transfer of qty of product code at rate from HO to the tests' branch S2B, saved as Billing's transfer mode saves it; its number.</summary>
+    Private Shared Function Transfer(code As String, qty As Double, rate As Double) As String
+        Dim Srv As New DBService.DBService With {.Url = m_URL}
+        Assert.True(Srv.fbUPDAquery(m_Constring, "insert into brmas (br_cod, br_nm, br_prefix) select 'S2B', 'S2 BRANCH', 'S2' where not exists (select 1 from brmas where br_cod = 'S2B')", "", ""))
+        Dim b As New ClassBilling With {.Billtype = 1, .Brcod = "HO", .Crcode = "S2B", .Cuname = "S2 BRANCH", .Rc = "R01", .Tot = qty * rate, .Netamt = qty * rate, .BillDate = m_Date,
+                                        .Orddet = "<NewDataSet><Table><TRD_PC>" & code & "</TRD_PC><TRD_QTY>" & qty & "</TRD_QTY><TRD_BUN>1</TRD_BUN><TRD_SRT>" & rate & "</TRD_SRT></Table></NewDataSet>",
+                                        .Paydet = "", .Offerdet = "", .AddLessDet = ""}
+        Dim msg As String = ""
+        Call New ClassBillingFn().UpdateOFFERBill(b, msg)
+        Assert.True(b.Billno <> "", msg)
+        Return b.Billno
+    End Function
+
+    <Fact>
+    Public Sub A_transfer_is_cancelled_and_its_stock_comes_back()
+        Ui.Run(Sub()
+                   Dim m = T2.Admin()
+                   Product("S2TC", 8, 30)
+                   Dim before = Stock("S2TC")
+                   Dim no = Transfer("S2TC", 5, 8)
+                   Assert.Equal(before - 5, Stock("S2TC"))
+                   Dim f = Screens.OpenFrom(Of Tfrcancel)(m.TransferCancelToolStripMenuItem)
+                   f.TxtBillno.Text = no
+                   Assert.False(Screens.Validate(f, "TxtBillno_Validating"))
+                   Assert.Equal("S2B S2 BRANCH", f.LblParty.Text)
+                   Ui.AnswerYes = True
+                   Try
+                       f.BtnCancelOk.PerformClick()
+                   Finally
+                       Ui.AnswerYes = False
+                   End Try
+                   Assert.Equal("Transfer Cancelled", Ui.LastMessage())
+                   Assert.Equal(before, Stock("S2TC"))
+                   Assert.Equal("0", Screens.Scalar("select sum(st_qty) from stomas where st_cod = 'S2TC' and st_brcod = 'S2B'"))
+                   Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub A_transfer_copy_is_shown_and_an_unknown_number_is_refused()
+        Ui.Run(Sub()
+                   Dim m = T2.Admin()
+                   Product("S2TP", 9, 30)
+                   Dim no = Transfer("S2TP", 2, 9)
+                   Dim f = Screens.OpenFrom(Of Tfrcopy)(m.TransferCopyToolStripMenuItem)
+                   f.TxtBillno.Text = "S2NONE"
+                   Assert.True(Screens.Validate(f, "TxtBillno_Validating"))
+                   Assert.Equal("Transfer not found", Ui.LastMessage())
+                   f.TxtBillno.Text = no
+                   Assert.False(Screens.Validate(f, "TxtBillno_Validating"))
+                   Assert.Equal(18.0, Val(f.LblAmt.Text))
+                   f.BtnPrint.PerformClick()
+                   Ui.Until(Function() Ui.Open(Of Rpt_Viewer)() IsNot Nothing)
+                   Close()
+               End Sub)
+    End Sub
 End Class

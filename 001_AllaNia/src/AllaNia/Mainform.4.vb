@@ -926,5 +926,17 @@ Partial Public Class Mainform
         form.Show()
     End Sub
 
+    Private Sub TransferCopyToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TransferCopyToolStripMenuItem.Click
+        Dim form As New Tfrcopy
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    Private Sub TransferCancelToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TransferCancelToolStripMenuItem.Click
+        Dim form As New Tfrcancel
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
 End Class
 End Namespace

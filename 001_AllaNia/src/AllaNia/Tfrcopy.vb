@@ -1,0 +1,55 @@
+Namespace allaNia
+''' <summary>
+''' Transfer Copy (Inventory > Transactions): a duplicate of a branch's saved branch transfer, shown
+''' in the report viewer as Billing's transfer print shows it (the TRANSFER layout, "DUPLICATE COPY").
+''' </summary>
+Public Class Tfrcopy
+    Dim BilldataFn As New ClassBillingFn
+    Dim Ada As New DataTable
+
+    Private Sub Tfrcopy_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        TxtBrcod.Text = m_DefaultBranch
+        If Len(Trim(m_BranchCode)) <> 0 Then
+            TxtBrcod.Text = m_BranchCode
+            TxtBrcod.ReadOnly = True
+        End If
+        CmbCtype.SelectedIndex = 0
+        TxtBillno.Text = ""
+        LblBdate.Text = "" : LblParty.Text = "" : LblAmt.Text = ""
+    End Sub
+
+    Private Sub TxtBillno_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtBillno.Validating
+        If Len(Trim(TxtBillno.Text)) = 0 Then Exit Sub
+        Ada = BilldataFn.RPT_TFRBILL(Trim(TxtBillno.Text), Trim(TxtBrcod.Text), CmbCtype.SelectedIndex + 1)
+        If Ada.Rows.Count > 0 Then
+            LblBdate.Text = Format(Ada.Rows(0)("sh_dt"), "dd/MM/yyyy")
+            LblParty.Text = RnullS(Ada.Rows(0)("sh_tobrcod"))
+            LblAmt.Text = TransformN(rnull(Ada.Rows(0)("sh_amt")), 12, m_IDecpos, True, "")
+        Else
+            MsgBox("Transfer not found")
+            LblBdate.Text = "" : LblParty.Text = "" : LblAmt.Text = ""
+            e.Cancel = True
+        End If
+    End Sub
+
+    Private Sub BtnPrint_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnPrint.Click
+        If Len(Trim(TxtBillno.Text)) = 0 Or Ada.Rows.Count = 0 Then
+            MsgBox("Transfer not found")
+            TxtBillno.Focus()
+            Exit Sub
+        End If
+        Dim Crv As New Rpt_Viewer
+        Dim Rptdoc As New CrystalDecisions.CrystalReports.Engine.ReportDocument
+        Rptdoc.Load(Application.StartupPath & "\Reports\" & "TRANSFER" & ".RPT")
+        Rptdoc.SetDataSource(Ada)
+        Rptdoc.SetParameterValue("cpy", "DUPLICATE COPY")
+        Rptdoc.SetParameterValue("HD", "")
+        Crv.CrptV.ReportSource = Rptdoc
+        Crv.Show()
+    End Sub
+
+    Private Sub btnexit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnexit.Click
+        Me.Close()
+    End Sub
+End Class
+End Namespace
