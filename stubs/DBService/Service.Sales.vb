@@ -672,6 +672,44 @@ Partial Public Class DBService
         End Try
     End Function
 
+    ''' <summary>
+    ''' Redeems Amt points of loyalty member lmcod (its code or mobile; given back as its code) in
+    ''' branch Brcod on Dt (Redeem Point): a redeem numbered in the year, and the points taken off
+    ''' (points, p_trn -1). The answer is the redeem number, or a text starting with Error when the
+    ''' member is unknown or has fewer points.
+    ''' </summary>
+    Public Function fsUpdateRedeem(ByRef lmcod As String, ByVal Amt As Double, ByVal Brcod As String, ByVal Dt As String, ByVal Rmcod As String, ByVal Sc As String) As String
+        Try
+            Using Cn As NpgsqlConnection = Connect(Sc)
+                Using Tr As NpgsqlTransaction = Cn.BeginTransaction()
+                    Dim Cod As Object = Scalar(Cn, "select lm_cod from loyaltymas where (lm_cod = @c or lm_mobile = @c) and coalesce(lm_inactive, 0) = 0 order by (lm_cod = @c) desc limit 1", "c", Trim(lmcod))
+                    If Cod Is Nothing Then Return "Error Member not found"
+                    lmcod = CStr(Cod)
+                    Dim Bal As Double = CDbl(Scalar(Cn, "select coalesce(sum(p_pointamt * p_trn), 0) from points where p_lmcod = @c", "c", lmcod))
+                    If Amt <= 0 OrElse Amt > Bal Then Return "Error Points more than balance " & Bal.ToString(CultureInfo.InvariantCulture)
+                    Run(Cn, "lock table redeem in exclusive mode")
+                    Dim No As String = CStr(Scalar(Cn, "select (coalesce(max(rd_no::numeric), 0) + 1)::text from redeem where rd_no ~ '^[0-9]+$'"))
+                    Dim Rdt As Date = Date.ParseExact(Dt, "yyyy-MM-dd", CultureInfo.InvariantCulture)
+                    Run(Cn, "insert into redeem (rd_no, rd_dt, rd_lmcod, rd_amt, rd_brcod, rd_rmcod) values (@no, @dt, @c, @amt, @br, @rm)",
+                        "no", No, "dt", Rdt, "c", lmcod, "amt", Amt, "br", Trim(Brcod), "rm", Trim(Rmcod))
+                    Run(Cn, "insert into points (p_lmcod, p_dt, p_billno, p_brcod, p_pointamt, p_trn) values (@c, @dt, @no, @br, @amt, -1)",
+                        "c", lmcod, "dt", Rdt, "no", No, "br", Trim(Brcod), "amt", Amt)
+                    Tr.Commit()
+                    Return No
+                End Using
+            End Using
+        Catch ex As Exception
+            Console.Error.WriteLine("fsUpdateRedeem: " & ex.Message)
+            Return "Error " & ex.Message
+        End Try
+    End Function
+
+    ''' <summary>A redeem of branch Brcod (rd_amt the amount a bill may set against it).</summary>
+    Public Function fvRptredeem(ByVal sC As String, ByVal Billno As String, ByVal Brcod As String) As DataSet
+        Return GetDataSet(sC, "select r.rd_no, r.rd_dt, r.rd_lmcod, m.lm_nm, r.rd_amt, r.rd_rmcod from redeem r left join loyaltymas m on m.lm_cod = r.rd_lmcod " &
+            "where r.rd_no = @no and r.rd_brcod = @br", "no", Trim(Billno), "br", Trim(Brcod))
+    End Function
+
     Private Shared Function SalesTxt(ByVal Row As XmlNode, ByVal Name As String) As String
         For Each C As XmlNode In Row.ChildNodes
             If String.Equals(C.LocalName, Name, StringComparison.OrdinalIgnoreCase) Then Return Trim(C.InnerText)

@@ -205,4 +205,29 @@ Public Class SalesJobTests
                    Close()
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub A_member_redeems_points()
+        Ui.Run(Sub()
+                   Dim m = T2.Admin()
+                   Dim Srv As New DBService.DBService With {.Url = m_URL}
+                   For Each s In {"insert into loyaltymas (lm_cod, lm_nm, lm_mobile, lm_inactive) select 'S2L1', 'S2 MEMBER', '9000000216', 0 where not exists (select 1 from loyaltymas where lm_cod = 'S2L1')",
+                                  "insert into points (p_lmcod, p_dt, p_billno, p_brcod, p_pointamt, p_trn) values ('S2L1', now(), 'S2EARN', 'HO', 100, 1)"}
+                       Assert.True(Srv.fbUPDAquery(m_Constring, s, "", ""), s)
+                   Next
+                   Dim before = CDbl(Screens.Scalar("select sum(p_pointamt * p_trn) from points where p_lmcod = 'S2L1'"))
+                   Dim f = Screens.OpenFrom(Of Redeem)(m.RedeemPointToolStripMenuItem)
+                   f.TxtMobile.Text = "9000000216"
+                   Assert.False(Screens.Validate(f, "TxtMobile_Validating"))
+                   Assert.Equal("S2 MEMBER", f.LblName.Text)
+                   Assert.Equal(before, Val(f.LblBalance.Text))
+                   f.TxtRc.Text = "R01"
+                   f.TxtAmt.Text = "40"
+                   f.BtnSave.PerformClick()
+                   Assert.Equal("Redeem No. " & f.LblRedeemNo.Text, Ui.LastMessage())
+                   Assert.Equal(before - 40, CDbl(Screens.Scalar("select sum(p_pointamt * p_trn) from points where p_lmcod = 'S2L1'")))
+                   Assert.Equal(40.0, New ClassBillingFn().GET_REDEEMEDFORADJUST(f.LblRedeemNo.Text, "HO", 1))
+                   Close()
+               End Sub)
+    End Sub
 End Class

@@ -648,5 +648,11 @@ Partial Public Class Mainform
         bc.Show()
     End Sub
 
+    Private Sub RedeemPointToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RedeemPointToolStripMenuItem.Click
+        Dim C As New Redeem
+        C.MdiParent = Me
+        C.Show()
+    End Sub
+
 End Class
 End Namespace

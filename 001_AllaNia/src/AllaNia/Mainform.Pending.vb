@@ -364,12 +364,5 @@ Partial Public Class Mainform
         frm1.Show()
     End Sub
 
-    ' from Mainform.5.vb: Redeem
-    Private Sub RedeemPointToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RedeemPointToolStripMenuItem.Click
-        Dim C As New Redeem
-        C.MdiParent = Me
-        C.Show()
-    End Sub
-
 End Class
 End Namespace

@@ -1,0 +1,79 @@
+Namespace allaNia
+''' <summary>
+''' Loyalty > Redeem Point: a loyalty member (by mobile or code) redeems points. The member's
+''' balance is read from the loyalty summary (fvRptLoyaltySummary); the redemption is saved by
+''' fsUpdateRedeem, whose number a bill then takes in its Redeem box.
+''' </summary>
+Public Class Redeem
+    Dim Srv As New DBService.DBService
+    Dim Csrdata As New ClassFreeScheme
+    Dim Csrdatafn As New ClassFreeSchemeFn
+    Dim RepData As New ClassSalesMan
+    Dim Repdatafn As New ClassSalesManFn
+    Dim Balance As Double
+
+    Private Sub Redeem_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Srv.Url = m_URL
+        ClearAll()
+    End Sub
+
+    Private Sub ClearAll()
+        TxtMobile.Text = ""
+        LblName.Text = ""
+        LblBalance.Text = ""
+        TxtRc.Text = ""
+        TxtAmt.Text = ""
+        Csrdata.LmExist = False
+        Balance = 0
+    End Sub
+
+    Private Sub TxtMobile_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtMobile.Validating
+        If Len(Trim(TxtMobile.Text)) = 0 Then Exit Sub
+        Csrdata.LmExist = False
+        Csrdatafn.GetLoyaltyMas(Trim(TxtMobile.Text), 1, Csrdata)
+        If Not Csrdata.LmExist Then Csrdatafn.GetLoyaltyMas(Trim(TxtMobile.Text), 0, Csrdata)
+        If Not Csrdata.LmExist Or Csrdata.LMINACTIVE = 1 Then
+            MsgBox("Member not found")
+            LblName.Text = "" : LblBalance.Text = ""
+            e.Cancel = True
+            Exit Sub
+        End If
+        LblName.Text = Csrdata.LmNm
+        Balance = 0
+        For Each Dr As DataRow In Srv.fvRptLoyaltySummary(m_Constring, Format(m_Date, "yyyy-MM-dd")).Tables(0).Rows
+            If Trim(RnullS(Dr("Code"))) = Trim(Csrdata.LmCode) Then Balance = rnull(Dr("Balance"))
+        Next
+        LblBalance.Text = TransformN(Balance, 12, m_IDecpos, True, "")
+    End Sub
+
+    Private Sub TxtRc_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtRc.Validating
+        If Len(Trim(TxtRc.Text)) = 0 Then Exit Sub
+        Repdatafn.GetRepMas(Trim(TxtRc.Text), RepData)
+        If RepData.CRM_EXIST = False Then
+            e.Cancel = True
+            m_srchRepMas(TxtRc)
+        End If
+    End Sub
+
+    Private Sub BtnSave_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnSave.Click
+        If Not Csrdata.LmExist Then MsgBox("Member not found") : TxtMobile.Focus() : Exit Sub
+        If Val(TxtAmt.Text) <= 0 Then MsgBox("Points Not Entered") : TxtAmt.Focus() : Exit Sub
+        Dim Lmcod As String = Csrdata.LmCode
+        Dim Rslt As String
+        Srv.Url = m_URL
+        Rslt = Srv.fsUpdateRedeem(Lmcod, Val(TxtAmt.Text), m_DefaultBranch, Format(m_Date, "yyyy-MM-dd"), Trim(TxtRc.Text), m_Constring)
+        If Mid(Rslt, 1, 5) = "Error" Then
+            MsgBox(Rslt)
+            Exit Sub
+        End If
+        ClearAll()
+        LblRedeemNo.Text = Trim(Rslt)
+        MsgBox("Redeem No. " & Trim(Rslt))
+        TxtMobile.Focus()
+    End Sub
+
+    Private Sub btnexit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnexit.Click
+        Me.Close()
+    End Sub
+End Class
+End Namespace
