@@ -710,6 +710,27 @@ Partial Public Class DBService
             "where r.rd_no = @no and r.rd_brcod = @br", "no", Trim(Billno), "br", Trim(Brcod))
     End Function
 
+    ''' <summary>
+    ''' E-Invoice Copy: the sales bills of branch Brcod ("" every branch) dated dtf to dtt (yyyy-MM-dd)
+    ''' that have an e-invoice reference (einvoice), with their IRN, acknowledgement and QR code.
+    ''' </summary>
+    Public Function GetQRCODINVOICEFROPRINT(ByVal sCons As String, ByVal Opt As String, ByVal dtf As String, ByVal dtt As String, ByVal Brcod As String) As DataSet
+        Return EinvoicedDocs(sCons, "salhead", dtf, dtt, Brcod)
+    End Function
+
+    ''' <summary>E-Creditnote Copy: the sales returns of the branch and period that have an e-invoice reference, as GetQRCODINVOICEFROPRINT.</summary>
+    Public Function GetQRCODCRNOTEFROPRINT(ByVal sCons As String, ByVal Opt As String, ByVal dtf As String, ByVal dtt As String, ByVal Brcod As String) As DataSet
+        Return EinvoicedDocs(sCons, "srethead", dtf, dtt, Brcod)
+    End Function
+
+    Private Function EinvoicedDocs(ByVal sCons As String, ByVal Hd As String, ByVal dtf As String, ByVal dtt As String, ByVal Brcod As String) As DataSet
+        Return GetDataSet(sCons, "select h.sh_no, h.sh_dt, h.sh_cucod, h.sh_name, " &
+            "coalesce(h.sh_amt, 0) - coalesce(h.sh_disamt, 0) + coalesce(h.sh_tax, 0) + coalesce(h.sh_cess, 0) + coalesce(h.sh_coi, 0) as sh_netamt, " &
+            "e.ei_irn, e.ei_ackno, e.ei_ackdt, e.ei_qrcode from " & Hd & " h join einvoice e on e.ei_billno = h.sh_no and e.ei_billdt::date = h.sh_dt::date " &
+            "where h.sh_dt::date between @f and @t and (@br = '' or h.sh_brcod = @br) and coalesce(e.ei_irn, '') <> '' and coalesce(h.sh_flg, '') <> 'C' order by h.sh_dt, h.sh_no",
+            "f", Date.ParseExact(Trim(dtf), "yyyy-MM-dd", CultureInfo.InvariantCulture), "t", Date.ParseExact(Trim(dtt), "yyyy-MM-dd", CultureInfo.InvariantCulture), "br", Trim(Brcod))
+    End Function
+
     Private Shared Function SalesTxt(ByVal Row As XmlNode, ByVal Name As String) As String
         For Each C As XmlNode In Row.ChildNodes
             If String.Equals(C.LocalName, Name, StringComparison.OrdinalIgnoreCase) Then Return Trim(C.InnerText)

@@ -230,4 +230,47 @@ Public Class SalesJobTests
                    Close()
                End Sub)
     End Sub
+
+    ''' <summary>Lists the documents of today on the copy screen f (EINV or ECRN) and returns the grid's rows.</summary>
+    Private Shared Function Listed(f As Form) As DataTable
+        Screens.Handler(f, "BtnShow_Click", f, EventArgs.Empty)
+        Return CType(CType(f.Controls("DgvBills"), DataGridView).DataSource, DataTable)
+    End Function
+
+    <Fact>
+    Public Sub An_e_invoice_copy_lists_and_shows_an_e_invoiced_bill()
+        Ui.Run(Sub()
+                   Dim m = T2.Admin()
+                   Product("S2EI", 12, 20)
+                   Dim no = Bill("S2EI", 2, 12)
+                   Dim Srv As New DBService.DBService With {.Url = m_URL}
+                   Srv.UPDATEEINVOICEKSA(no, Format(m_Date, "yyyy-MM-dd"), "S2IRN" & no, "QR", "S2ACK" & no, m_Date, "", 0, "", "", m_Constring)
+                   Dim f = Screens.OpenFrom(Of EINV)(m.EinvCopy)
+                   Dim t = Listed(f)
+                   Dim row = t.Select("sh_no = '" & no & "'").Single()
+                   Assert.Equal("S2IRN" & no, CStr(row("ei_irn")))
+                   f.DgvBills.CurrentCell = f.DgvBills.Rows(t.Rows.IndexOf(row)).Cells(0)
+                   f.BtnPrint.PerformClick()
+                   Ui.Until(Function() Ui.Open(Of Rpt_Viewer)() IsNot Nothing)
+                   Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub An_e_creditnote_copy_lists_an_e_invoiced_sales_return()
+        Ui.Run(Sub()
+                   Dim m = T2.Admin()
+                   Product("S2EC", 7, 20)
+                   Dim r As New ClassBilling With {.Billtype = 2, .Brcod = "HO", .Crcode = "C001", .Rc = "R01", .Tot = 7, .Netamt = 7, .BillDate = m_Date, .Refdt = Format(m_Date, "yyyy-MM-dd"),
+                                                   .Orddet = "<NewDataSet><Table><TRD_PC>S2EC</TRD_PC><TRD_QTY>1</TRD_QTY><TRD_BUN>1</TRD_BUN><TRD_SRT>7</TRD_SRT></Table></NewDataSet>"}
+                   Dim msg As String = ""
+                   Call New ClassBillingFn().UpdateSalesreturn(r, msg)
+                   Assert.True(r.Billno <> "", msg)
+                   Dim Srv As New DBService.DBService With {.Url = m_URL}
+                   Srv.UPDATEEINVOICEKSA(r.Billno, Format(m_Date, "yyyy-MM-dd"), "S2CRN" & r.Billno, "QR", "S2ACK", m_Date, "", 0, "", "", m_Constring)
+                   Dim f = Screens.OpenFrom(Of ECRN)(m.Ecrncopy)
+                   Assert.Equal("S2CRN" & r.Billno, CStr(Listed(f).Select("ei_irn = 'S2CRN" & r.Billno & "'").Single()("ei_irn")))
+                   Close()
+               End Sub)
+    End Sub
 End Class

@@ -654,5 +654,17 @@ Partial Public Class Mainform
         C.Show()
     End Sub
 
+    Private Sub EinvCopy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EinvCopy.Click
+        Dim frm1 As New EINV
+        frm1.MdiParent = Me
+        frm1.Show()
+    End Sub
+
+    Private Sub Ecrncopy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Ecrncopy.Click
+        Dim frm1 As New ECRN
+        frm1.MdiParent = Me
+        frm1.Show()
+    End Sub
+
 End Class
 End Namespace
