@@ -375,5 +375,23 @@ Partial Public Class MainFormOLD
         new_barcode_print.Show()
     End Sub
 
+    Private Sub Productwise_Customerwise_Monthwise_Sales_Click(sender As Object, e As EventArgs) Handles Productwise_Customerwise_Monthwise_Sales.Click
+        Dim n As New ProCusMthSales()
+        n.MdiParent = Me
+        n.Show()
+    End Sub
+
+    Private Sub Month_Wise_Sales_Click(sender As Object, e As EventArgs) Handles Month_Wise_Sales.Click
+        Dim New_Month_Wise_Sales As New MthSalesNew
+        New_Month_Wise_Sales.MdiParent = Me
+        New_Month_Wise_Sales.Show()
+    End Sub
+
+    Private Sub Customer_Wise_GP_Click(sender As Object, e As EventArgs) Handles Customer_Wise_GP.Click
+        Dim new_gp_cus_frm As New GPCUS()
+        new_gp_cus_frm.MdiParent = Me
+        new_gp_cus_frm.Show()
+    End Sub
+
 End Class
 End Namespace

@@ -656,6 +656,14 @@ Partial Public Class Mainform
 
     Private Sub EinvCopy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EinvCopy.Click
         Dim frm1 As New EINV
+    Private Sub DocumentNoInitilizationToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DocumentNoInitilizationToolStripMenuItem.Click
+        Dim p As New VoucherInit
+        p.MdiParent = Me
+        p.Show()
+    End Sub
+
+    Private Sub BackupToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BackupToolStripMenuItem.Click
+        Dim frm1 As New Backup
         frm1.MdiParent = Me
         frm1.Show()
     End Sub
@@ -664,6 +672,16 @@ Partial Public Class Mainform
         Dim frm1 As New ECRN
         frm1.MdiParent = Me
         frm1.Show()
+    Private Sub TypewiseSalesReg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TypewiseSalesReg.Click
+        Dim X1 As New TypewiseSales
+        X1.MdiParent = Me
+        X1.Show()
+    End Sub
+
+    Private Sub SalesFlashToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalesFlashToolStripMenuItem.Click
+        Dim x As New SalesFlash
+        x.MdiParent = Me
+        x.Show()
     End Sub
 
 End Class

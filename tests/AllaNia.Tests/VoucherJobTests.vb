@@ -1,0 +1,488 @@
+Imports System.ComponentModel
+Imports allaNia
+
+''' <summary>The voucher screens that VoucherTests leaves out: each entered through its own screen
+''' as Mainform opens it, saved with CmdSave, read back from the ledger; the receipt screens and
+''' Contravou that only the ledger's drill-down opens, shown with the voucher it opened.</summary>
+Public Class VoucherJobTests
+    ''' <summary>The voucher's ledger lines (code, side, amount) in line order.</summary>
+    Private Shared Function Lines(vtyp As String, vn As Double) As DataTable
+        Return Q("select le_sn, le_cod, le_tc, le_amt from ledger where le_vtyp='" & vtyp & "' and le_vn=" & vn & " order by le_sn")
+    End Function
+
+    ''' <summary>Asserts line i of the table: code, side (1 debit, 2 credit) and amount.</summary>
+    Private Shared Sub Posted(t As DataTable, i As Integer, code As String, tc As String, amount As Double)
+        Assert.True(t.Rows.Count > i, Dump(t))
+        Assert.Equal(code, t.Rows(i)("le_cod").ToString())
+        Assert.Equal(tc, t.Rows(i)("le_tc").ToString().Trim())
+        Assert.Equal(amount, CDbl(t.Rows(i)("le_amt")))
+    End Sub
+
+    <Fact>
+    Public Sub A_cash_payment_credits_cash_and_debits_the_supplier()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Dim f = OpenFrom(Of Paymentvoucher)(m.Payment_Voucher)
+                   Assert.Equal("CASH", f.TxtCode.Text.Trim())
+                   Call_(f, "Txtvou_GotFocus", f.Txtvou, EventArgs.Empty)
+                   Dim vn = Val(f.Txtvou.Text)
+                   Cell(f.KtFlex1, 1, 1, "S001")
+                   Cell(f.KtFlex1, 1, 5, "310")
+                   f.TxtNar.Text = "V2 PAYMENT"
+                   f.CmdSave.PerformClick()
+                   Dim t = Lines("03", vn)
+                   Assert.Equal(2, t.Rows.Count)
+                   Posted(t, 0, "CASH", "2", 310)
+                   Posted(t, 1, "S001", "1", 310)
+                   f.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub A_payment_voucher_keeps_a_party_out_of_its_cash_or_bank_box()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Dim f = OpenFrom(Of Paymentvoucher)(m.Payment_Voucher)
+                   f.TxtCode.Text = "S001"
+                   Assert.True(Validate(f, "TxtCode_Validating", f.TxtCode))
+                   f.TxtCode.Text = "BANK1"
+                   Assert.False(Validate(f, "TxtCode_Validating", f.TxtCode))
+                   Assert.Equal("CITY BANK", f.LblCabank.Text.Trim())
+                   f.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub A_contra_debits_the_bank_and_credits_cash_and_the_ledger_opens_it_in_Contravou()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Account("V2CB", "V2 CONTRA BANK", "BA")
+                   Dim f = OpenFrom(Of ContraXgrid)(m.Contravoucher)
+                   f.TxtCode.Text = "V2CB"
+                   Call_(f, "TxtCode_Validating", f.TxtCode, New CancelEventArgs())
+                   Call_(f, "Txtvou_GotFocus", f.Txtvou, EventArgs.Empty)
+                   Dim vn = Val(f.Txtvou.Text)
+                   Dim sp = CType(Field(f, "SpDt"), DataTable)
+                   Dim r = sp.NewRow() : r("Sn") = 1 : r("AcCode") = "CASH" : r("Branch") = "HO" : r("RefNo") = "V2C1" : r("CrAmount") = 220 : sp.Rows.Add(r)
+                   f.CmdSave.PerformClick()
+                   f.Close()
+                   Dim t = Lines("60", vn)
+                   Assert.Equal(2, t.Rows.Count)
+                   Posted(t, 0, "V2CB", "1", 220)
+                   Posted(t, 1, "CASH", "2", 220)
+                   DrillDown(m, "V2CB", "60")
+                   Ui.Until(Function() Ui.Open(Of Contravou)() IsNot Nothing AndAlso Ui.Open(Of Contravou)().Visible)
+                   Dim c = Ui.Open(Of Contravou)()
+                   ' The number box sends itself a TAB to load the voucher; under Xvfb the key may not
+                   ' arrive, so focus moves on as the TAB would move it.
+                   Ui.Until(Function() Val(c.Txtvou.Text) = vn, 10)
+                   If c.Txtvou.Focused Then c.SelectNextControl(c.Txtvou, True, True, True, True)
+                   Ui.Until(Function() c.KtFlex1.get_TextMatrix(1, 1) = "CASH", 10)
+                   Assert.Equal(vn, Val(c.Txtvou.Text))
+                   Assert.Equal("V2CB", c.TxtCode.Text.Trim())
+                   c.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub A_sales_voucher_debits_the_customer_and_credits_sales()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Account("V2SA", "V2 SALES", "SA")
+                   Dim f = OpenFrom(Of Salesvoucher)(m.Sales_Voucher)
+                   Call_(f, "Txtvou_GotFocus", f.Txtvou, EventArgs.Empty)
+                   Dim vn = Val(f.Txtvou.Text)
+                   Cell(f.KtFlex1, 1, 1, "C001")
+                   Cell(f.KtFlex1, 1, 5, "510")
+                   Cell(f.KtFlex1, 2, 1, "V2SA")
+                   Cell(f.KtFlex1, 2, 6, "510")
+                   f.CmdSave.PerformClick()
+                   Dim t = Lines("02", vn)
+                   Assert.Equal(2, t.Rows.Count)
+                   Posted(t, 0, "C001", "1", 510)
+                   Posted(t, 1, "V2SA", "2", 510)
+                   f.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub A_sales_return_voucher_credits_the_customer()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Account("V2SA", "V2 SALES", "SA")
+                   Dim f = OpenFrom(Of SalesReturnvoucher)(m.Sales_Return)
+                   Call_(f, "Txtvou_GotFocus", f.Txtvou, EventArgs.Empty)
+                   Dim vn = Val(f.Txtvou.Text)
+                   Cell(f.KtFlex1, 1, 1, "V2SA")
+                   Cell(f.KtFlex1, 1, 5, "120")
+                   Cell(f.KtFlex1, 2, 1, "C001")
+                   Cell(f.KtFlex1, 2, 6, "120")
+                   f.CmdSave.PerformClick()
+                   Dim t = Lines("07", vn)
+                   Assert.Equal(2, t.Rows.Count)
+                   Posted(t, 0, "V2SA", "1", 120)
+                   Posted(t, 1, "C001", "2", 120)
+                   f.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub A_purchase_voucher_credits_the_supplier_and_debits_purchases()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Account("V2PU", "V2 PURCHASES", "PU")
+                   Dim f = OpenFrom(Of Purchasevoucher)(m.Purchase_Voucher)
+                   Call_(f, "Txtvou_GotFocus", f.Txtvou, EventArgs.Empty)
+                   Dim vn = Val(f.Txtvou.Text)
+                   f.TxtCode.Text = "S001"
+                   Assert.False(Validate(f, "TxtCode_Validating", f.TxtCode))
+                   Cell(f.KtFlex1, 1, 1, "V2PU")
+                   Cell(f.KtFlex1, 1, 5, "640")
+                   f.CmdSave.PerformClick()
+                   Dim t = Lines("04", vn)
+                   Assert.Equal(2, t.Rows.Count)
+                   Posted(t, 0, "S001", "2", 640)
+                   Posted(t, 1, "V2PU", "1", 640)
+                   f.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub A_purchase_return_voucher_debits_the_supplier()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Account("V2PU", "V2 PURCHASES", "PU")
+                   Dim f = OpenFrom(Of PurchaseReturnvoucher)(m.Purchase_Return)
+                   Call_(f, "Txtvou_GotFocus", f.Txtvou, EventArgs.Empty)
+                   Dim vn = Val(f.Txtvou.Text)
+                   f.TxtCode.Text = "S001"
+                   Assert.False(Validate(f, "TxtCode_Validating", f.TxtCode))
+                   Cell(f.KtFlex1, 1, 1, "V2PU")
+                   Cell(f.KtFlex1, 1, 5, "90")
+                   f.CmdSave.PerformClick()
+                   Dim t = Lines("06", vn)
+                   Assert.Equal(2, t.Rows.Count)
+                   Posted(t, 0, "S001", "1", 90)
+                   Posted(t, 1, "V2PU", "2", 90)
+                   f.Close()
+               End Sub)
+    End Sub
+
+    ''' <summary>A line of a branchwise grid screen's table (its SpDt), as typed.</summary>
+    Private Shared Sub GridLine(f As Form, code As String, ref As String, col As String, amount As Double)
+        Dim t = CType(Field(f, "SpDt"), DataTable)
+        Dim r = t.NewRow()
+        r("Sn") = t.Rows.Count + 1 : r("AcCode") = code : r("Branch") = "HO" : r("RefNo") = ref : r(col) = amount
+        r("Acid") = CDbl(Q("select ac_id from acmas where ac_cod='" & code & "'").Rows(0)(0))
+        r("Brid") = CDbl(Q("select br_id from brmas where br_cod='HO'").Rows(0)(0))
+        t.Rows.Add(r)
+    End Sub
+
+    <Fact>
+    Public Sub Receipt_voucher_advanced_debits_cash_and_credits_the_customer_as_type_50()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Dim f = OpenFrom(Of BRRctvouAdvXgrid)(m.ReceiptVocuherAdvanced)
+                   Assert.True(f.CmdSave.Enabled)
+                   f.TxtCode.Text = "CASH"
+                   Call_(f, "TxtCode_Validating", f.TxtCode, New CancelEventArgs())
+                   Call_(f, "Txtvou_GotFocus", f.Txtvou, EventArgs.Empty)
+                   Dim vn = Val(f.Txtvou.Text)
+                   f.TxtBc.Text = "HO"
+                   GridLine(f, "C001", "V2A1", "CrAmount", 415)
+                   f.CmdSave.PerformClick()
+                   Dim t = Lines("50", vn)
+                   Assert.Equal(2, t.Rows.Count)
+                   Posted(t, 0, "CASH", "1", 415)
+                   Posted(t, 1, "C001", "2", 415)
+                   f.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Payment_voucher_advanced_credits_the_bank_and_debits_the_supplier_as_type_55()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Dim f = OpenFrom(Of BRPayvouAdvXgrid)(m.PaymentvoucherADV)
+                   Assert.True(f.CmdSave.Enabled)
+                   f.TxtCode.Text = "BANK1"
+                   Call_(f, "TxtCode_Validating", f.TxtCode, New CancelEventArgs())
+                   Call_(f, "Txtvou_GotFocus", f.Txtvou, EventArgs.Empty)
+                   Dim vn = Val(f.Txtvou.Text)
+                   f.TxtBc.Text = "HO"
+                   GridLine(f, "S001", "V2A2", "DrAmount", 235)
+                   f.CmdSave.PerformClick()
+                   Dim t = Lines("55", vn)
+                   Assert.Equal(2, t.Rows.Count)
+                   Posted(t, 0, "BANK1", "2", 235)
+                   Posted(t, 1, "S001", "1", 235)
+                   f.Close()
+               End Sub)
+    End Sub
+
+    ''' <summary>A collection of type vtyp (Ca cash, CC cheque) from party, saved through the program's
+    ''' ClassAcRctFn with the head row its screen writes (no bills settled).</summary>
+    Private Shared Sub Collect(vtyp As String, party As String, amount As Double, chq As String)
+        Dim h As New DataTable("Table"), d As New DataTable("Table")
+        For Each c In {"H_DT", "H_OBC", "H_BRCOD", "H_CUCOD", "H_RC", "H_CHENO", "H_CHDT", "H_AMT", "H_REP", "H_CDT", "H_FLG"}
+            h.Columns.Add(c, GetType(String))
+        Next
+        For Each c In {"C_SNO", "C_BNO", "C_BDT", "C_AMT", "C_DIS", "C_BC", "C_BRCOD", "C_COD", "C_DT"}
+            d.Columns.Add(c, GetType(String))
+        Next
+        Dim dt = Format(m_Date, "yyyy-MM-dd")
+        h.Rows.Add(dt, If(vtyp = "CC", "BANK1", ""), "HO", party, "", chq, dt, amount, "", dt, "")
+        Dim hw As New IO.StringWriter, dw As New IO.StringWriter
+        h.WriteXml(hw) : d.WriteXml(dw)
+        Dim r As New ClassAcRct With {.CR_RCTNO = "", .HDET = hw.ToString(), .TDET = dw.ToString()}
+        If vtyp = "CC" Then Call New ClassAcRctFn().Addchrct(r, 0, 0, "HO") Else Call New ClassAcRctFn().Addcashrct(r, 0, 0, "HO")
+    End Sub
+
+    ''' <summary>Opens the ledger of code and presses Enter on its last line of voucher type vtyp.</summary>
+    Private Shared Sub DrillDown(m As Mainform, code As String, vtyp As String)
+        Dim f = OpenFrom(Of LedgerNew)(m.Ledger)
+        f.TxtCode.Text = code
+        f.txtBc.Text = "HO"
+        f.MskDtf.Value = New Date(2026, 4, 1)
+        f.MskDtt.Value = New Date(2027, 3, 31)
+        f.BtnOk.PerformClick()
+        Dim h = Enumerable.Range(0, f.GridView1.DataRowCount).Last(Function(i) Convert.ToString(f.GridView1.GetRowCellValue(i, "s_vtyp")) = vtyp)
+        f.GridView1.FocusedRowHandle = h
+        Call_(f, "GridView1_KeyDown", f.GridView1, New KeyEventArgs(Keys.Enter))
+    End Sub
+
+    <Fact>
+    Public Sub The_ledger_s_drill_down_opens_a_cash_collection_in_CashRctMST()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Account("V2CR", "V2 CASH PARTY", "SD")
+                   Collect("Ca", "V2CR", 140, "")
+                   DrillDown(m, "V2CR", "Ca")
+                   Ui.Until(Function() Ui.Open(Of CashRctMST)() IsNot Nothing AndAlso Ui.Open(Of CashRctMST)().Visible)
+                   Dim c = Ui.Open(Of CashRctMST)()
+                   Ui.Until(Function() c.TxtCustCode.Text = "V2CR", 10)
+                   Assert.Equal(140.0, Val(c.TxtAmt.Text))
+                   c.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub The_ledger_s_drill_down_opens_a_cheque_collection_in_ChRCTMST()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Account("V2CQ", "V2 CHEQUE PARTY", "SD")
+                   Collect("CC", "V2CQ", 160, "V2CH1")
+                   DrillDown(m, "V2CQ", "CC")
+                   Ui.Until(Function() Ui.Open(Of ChRCTMST)() IsNot Nothing AndAlso Ui.Open(Of ChRCTMST)().Visible)
+                   Dim c = Ui.Open(Of ChRCTMST)()
+                   Ui.Until(Function() c.TxtCustCode.Text = "V2CQ", 10)
+                   Assert.Equal(160.0, Val(c.TxtAmt.Text))
+                   Assert.Equal("V2CH1", c.TxtCheno.Text.Trim())
+                   c.Close()
+               End Sub)
+    End Sub
+
+    ''' <summary>A note's grid line, as typed into the screen's table.</summary>
+    Private Shared Sub NoteLine(g As DataGridView, code As String, amount As Double)
+        Dim t = CType(g.DataSource, DataTable)
+        Dim r = t.NewRow()
+        r("le_cod") = code
+        r("le_amt") = amount
+        t.Rows.Add(r)
+        g.DataSource = Nothing
+        g.DataSource = t
+        Application.DoEvents()
+    End Sub
+
+    <Fact>
+    Public Sub A_credit_note_credits_the_customer()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Account("V2SA", "V2 SALES", "SA")
+                   Dim f = OpenFrom(Of CRNote)(m.Crnote)
+                   Call_(f, "TxtVou_GotFocus", f.TxtVou, EventArgs.Empty)
+                   Dim vn = Val(f.TxtVou.Text)
+                   Call_(f, "TxtVou_Validating", f.TxtVou, New CancelEventArgs())
+                   f.txtcode.Text = "C001"
+                   f.txtBc.Text = "HO"
+                   NoteLine(f.DgvVehicle, "V2SA", 75)
+                   f.CmdSave.PerformClick()
+                   Dim t = Lines("OC", vn)
+                   Assert.Equal(2, t.Rows.Count)
+                   Posted(t, 0, "C001", "2", 75)
+                   Posted(t, 1, "V2SA", "1", 75)
+                   f.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub A_debit_note_debits_the_supplier()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Account("V2PU", "V2 PURCHASES", "PU")
+                   Dim f = OpenFrom(Of DRNote)(m.DrNote)
+                   Call_(f, "TxtVou_GotFocus", f.TxtVou, EventArgs.Empty)
+                   Dim vn = Val(f.TxtVou.Text)
+                   Call_(f, "TxtVou_Validating", f.TxtVou, New CancelEventArgs())
+                   f.txtcode.Text = "S001"
+                   f.txtBc.Text = "HO"
+                   NoteLine(f.DgvVehicle, "V2PU", 65)
+                   f.CmdSave.PerformClick()
+                   Dim t = Lines("OD", vn)
+                   Assert.Equal(2, t.Rows.Count)
+                   Posted(t, 0, "S001", "1", 65)
+                   Posted(t, 1, "V2PU", "2", 65)
+                   f.Close()
+               End Sub)
+    End Sub
+End Class
+
+''' <summary>Post-dated cheques issued (Transactions > PDC Out, the PDC Out Register, PDC
+''' Realisation): a cheque issued through PDCOUT, listed in the register with its status,
+''' realised into its bank.</summary>
+Public Class PdcOutTests
+    ''' <summary>A bank with its PDC out account (PDC setting), made once.</summary>
+    Private Shared Sub Bank()
+        Account("V2OB", "V2 OUT BANK", "BA")
+        Account("V2OP", "V2 PDC OUT", "CUL")
+        Dim Srv As New DBService.DBService With {.Url = m_URL}
+        Dim id = Function(c As String) CDbl(Q("select ac_id from acmas where ac_cod='" & c & "'").Rows(0)(0))
+        Call New ClassPDCFn().Add_pdcset(New ClassPDC With {.Bankcod = "V2OB", .BankId = id("V2OB"), .Incod = "", .Inid = 0, .Outcod = "V2OP", .OUtid = id("V2OP")}, Srv)
+    End Sub
+
+    ''' <summary>Issues a cheque to S001 through the PDC Out screen; returns its voucher number.</summary>
+    Private Shared Function Issue(m As Mainform, chq As String, amount As Double) As Double
+        Dim f = OpenFrom(Of PDCOUT)(m.pdcout)
+        Call_(f, "Txtvou_GotFocus", f.Txtvou, EventArgs.Empty)
+        Dim vn = Val(f.Txtvou.Text)
+        f.TxtCode.Text = "V2OP"
+        Cell(f.KtFlex1, 1, 1, "S001")
+        Cell(f.KtFlex1, 1, 3, chq)
+        Cell(f.KtFlex1, 1, 4, Format(m_Date.AddDays(20), "dd/MM/yyyy"))
+        Cell(f.KtFlex1, 1, 5, amount.ToString())
+        f.CmdSave.PerformClick()
+        f.Close()
+        Return vn
+    End Function
+
+    ''' <summary>The register's row of cheque chq, read from the PDC Out Register.</summary>
+    Private Shared Function RegisterRow(m As Mainform, chq As String) As DataRow
+        Dim f = OpenFrom(Of PDCOutreg)(m.PDCOutRegisterToolStripMenuItem)
+        f.Optdt.Checked = True
+        f.txtBc.Text = "HO"
+        f.MskDtf.Value = New Date(2026, 4, 1)
+        f.MskDtt.Value = New Date(2027, 3, 31)
+        f.BtnOk.PerformClick()
+        Dim t = CType(GridSource(f), DataTable)
+        f.Close()
+        Dim r = t.Rows.Cast(Of DataRow)().SingleOrDefault(Function(x) x("LE_RN").ToString() = chq)
+        Assert.True(r IsNot Nothing, Dump(t))
+        Return r
+    End Function
+
+    <Fact>
+    Public Sub A_PDC_issued_is_posted_as_PO_and_listed_in_the_register_as_pending()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Bank()
+                   Dim chq = "V2Q" & DateTime.Now.Ticks Mod 1000000
+                   Dim vn = Issue(m, chq, 275)
+                   Dim led = Q("select le_cod, le_tc, le_amt from ledger where le_vtyp='PO' and le_vn=" & vn & " order by le_sn")
+                   Assert.Equal(2, led.Rows.Count)
+                   Assert.Equal("V2OP", led.Rows(0)("le_cod").ToString())
+                   Assert.Equal("2", led.Rows(0)("le_tc").ToString().Trim())
+                   Assert.Equal(275.0, CDbl(led.Rows(0)("le_amt")))
+                   Assert.Equal("S001", led.Rows(1)("le_cod").ToString())
+                   Assert.Equal("1", led.Rows(1)("le_tc").ToString().Trim())
+                   Dim r = RegisterRow(m, chq)
+                   Assert.Equal("V2 OUT BANK", r("BANK").ToString())
+                   Assert.Equal(275.0, CDbl(r("LE_AMT")))
+                   Assert.Equal("", r("LE_FLG").ToString().Trim())
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PDC_realisation_credits_the_bank_with_an_issued_cheque_and_the_register_shows_it_realised()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Bank()
+                   Dim chq = "V2R" & DateTime.Now.Ticks Mod 1000000
+                   Issue(m, chq, 185)
+                   Dim f = OpenFrom(Of PDCReal)(m.PDCRealisationToolStripMenuItem)
+                   f.OptOut.Checked = True
+                   f.TxtBank.Text = "V2OB"
+                   Call_(f, "TxtBank_Validating", f.TxtBank, New CancelEventArgs())
+                   f.TxtBc.Text = "HO"
+                   f.MskDtf.Value = New Date(2026, 4, 1)
+                   f.MskDtt.Value = New Date(2027, 3, 31)
+                   f.BtnOk.PerformClick()
+                   Dim t = CType(f.DgvPdc.DataSource, DataTable)
+                   Dim r = t.Rows.Cast(Of DataRow)().SingleOrDefault(Function(x) x("LE_RN").ToString() = chq)
+                   Assert.True(r IsNot Nothing, Dump(t))
+                   r("Sel") = True
+                   f.dtpdt.Value = m_Date
+                   f.CmdSave.PerformClick()
+                   Dim pr = Q("select le_cod, le_tc, le_amt from ledger where le_vtyp='PR' and le_vn=(select le_vn from ledger where le_vtyp='PR' and le_rn='" & chq & "' limit 1) order by le_sn")
+                   Assert.Equal(2, pr.Rows.Count)
+                   Assert.Equal("V2OB", pr.Rows(0)("le_cod").ToString())
+                   Assert.Equal("2", pr.Rows(0)("le_tc").ToString().Trim())
+                   Assert.Equal(185.0, CDbl(pr.Rows(0)("le_amt")))
+                   Assert.Equal("V2OP", pr.Rows(1)("le_cod").ToString())
+                   Assert.Equal("1", pr.Rows(1)("le_tc").ToString().Trim())
+                   f.Close()
+                   Assert.Equal("P", RegisterRow(m, chq)("LE_FLG").ToString().Trim())
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PDC_realisation_refuses_a_blank_bank()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Dim f = OpenFrom(Of PDCReal)(m.PDCRealisationToolStripMenuItem)
+                   f.TxtBank.Text = ""
+                   Dim before = Ui.Messages.Count
+                   f.CmdSave.PerformClick()
+                   Ui.Until(Function() Ui.Messages.Count > before)
+                   Assert.Equal("Bank Blank ! Cannot Save", Ui.LastMessage())
+                   f.Close()
+               End Sub)
+    End Sub
+End Class
+
+''' <summary>Books > Unadjusted Receipt: what customers paid on account, not set against a bill.</summary>
+Public Class UnAdjRctTests
+    <Fact>
+    Public Sub Unadjusted_receipt_lists_a_receipt_on_account_under_its_customer()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Account("V2UC", "V2 UNADJ CUSTOMER", "SD")
+                   Dim ref = "V2U" & DateTime.Now.Ticks Mod 1000000
+                   Dim vn = PostReceipt(m_Date, "V2UC", 333, ref)
+                   Dim f = OpenFrom(Of UnAdjRct)(m.UnadjustedReceiptToolStripMenuItem)
+                   f.MskDtf.Value = New Date(2026, 4, 1)
+                   f.MskDtt.Value = New Date(2027, 3, 31)
+                   f.BtnOk.PerformClick()
+                   Dim t = CType(GridSource(f), DataTable)
+                   Dim r = t.Rows.Cast(Of DataRow)().SingleOrDefault(Function(x) x("s_no").ToString() = ref)
+                   Assert.True(r IsNot Nothing, Dump(t))
+                   Assert.Equal("Rv " & vn, r("s_vn").ToString())
+                   Assert.StartsWith("V2 UNADJ CUSTOMER", UCase(r("s_des").ToString()))
+                   Assert.Equal(333.0, CDbl(r("s_dr")))
+                   f.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Unadjusted_receipt_keeps_an_unknown_account_in_its_box()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Dim f = OpenFrom(Of UnAdjRct)(m.UnadjustedReceiptToolStripMenuItem)
+                   f.TxtCode.Text = "V2NOSUCH"
+                   Assert.True(Validate(f, "TxtCode_Validating", f.TxtCode))
+                   f.TxtCode.Text = "C001"
+                   Assert.False(Validate(f, "TxtCode_Validating", f.TxtCode))
+                   Assert.StartsWith("ALPHA STORES", f.LblAcnm.Text)
+                   f.Close()
+               End Sub)
+    End Sub
+End Class
