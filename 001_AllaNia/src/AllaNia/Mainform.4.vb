@@ -928,6 +928,10 @@ Partial Public Class Mainform
 
     Private Sub TransferCopyToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TransferCopyToolStripMenuItem.Click
         Dim form As New Tfrcopy
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
     Private Sub DeptWiseSalesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeptWiseSalesToolStripMenuItem.Click
         ' The variable here is named forms. It holds only this new instance.
         Dim forms As New deptwisesales
@@ -944,6 +948,10 @@ Partial Public Class Mainform
 
     Private Sub TransferCancelToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TransferCancelToolStripMenuItem.Click
         Dim form As New Tfrcancel
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
     Private Sub ProductwiseCustomerwiseMonthwisesales_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProductwiseCustomerwiseMonthwisesales.Click
         Dim form As New ProCusMthSales
         form.MdiParent = Me

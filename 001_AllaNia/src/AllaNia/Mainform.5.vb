@@ -656,6 +656,10 @@ Partial Public Class Mainform
 
     Private Sub EinvCopy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EinvCopy.Click
         Dim frm1 As New EINV
+        frm1.MdiParent = Me
+        frm1.Show()
+    End Sub
+
     Private Sub DocumentNoInitilizationToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DocumentNoInitilizationToolStripMenuItem.Click
         Dim p As New VoucherInit
         p.MdiParent = Me
@@ -672,6 +676,8 @@ Partial Public Class Mainform
         Dim frm1 As New ECRN
         frm1.MdiParent = Me
         frm1.Show()
+    End Sub
+
     Private Sub TypewiseSalesReg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TypewiseSalesReg.Click
         Dim X1 As New TypewiseSales
         X1.MdiParent = Me

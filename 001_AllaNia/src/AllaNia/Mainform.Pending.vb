@@ -250,29 +250,5 @@ Partial Public Class Mainform
         frm1.Show()
     End Sub
 
-    ' from Mainform.5.vb: Backup
-    Private Sub BackupToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BackupToolStripMenuItem.Click
-        Dim frm1 As New Backup
-    ' from Mainform.5.vb: EINV
-    Private Sub EinvCopy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EinvCopy.Click
-        Dim frm1 As New EINV
-        frm1.MdiParent = Me
-        frm1.Show()
-    End Sub
-
-    ' from Mainform.5.vb: ECRN
-    Private Sub Ecrncopy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Ecrncopy.Click
-        Dim frm1 As New ECRN
-        frm1.MdiParent = Me
-        frm1.Show()
-    End Sub
-
-    ' from Mainform.5.vb: Redeem
-    Private Sub RedeemPointToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RedeemPointToolStripMenuItem.Click
-        Dim C As New Redeem
-        C.MdiParent = Me
-        C.Show()
-    End Sub
-
 End Class
 End Namespace
