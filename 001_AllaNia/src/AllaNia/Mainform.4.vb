@@ -926,6 +926,12 @@ Partial Public Class Mainform
         form.Show()
     End Sub
 
+    Private Sub TransferCopyToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TransferCopyToolStripMenuItem.Click
+        Dim form As New Tfrcopy
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
     Private Sub DeptWiseSalesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeptWiseSalesToolStripMenuItem.Click
         ' The variable here is named forms. It holds only this new instance.
         Dim forms As New deptwisesales
@@ -936,6 +942,12 @@ Partial Public Class Mainform
     Private Sub SalesSummaryToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalesSummaryToolStripMenuItem.Click
         ' The sales summary menu opens salesmanwise. SalesManWiseSales opens SalesmanwiseDetails.
         Dim form As New salesmanwise
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    Private Sub TransferCancelToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TransferCancelToolStripMenuItem.Click
+        Dim form As New Tfrcancel
         form.MdiParent = Me
         form.Show()
     End Sub

@@ -648,6 +648,18 @@ Partial Public Class Mainform
         bc.Show()
     End Sub
 
+    Private Sub RedeemPointToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RedeemPointToolStripMenuItem.Click
+        Dim C As New Redeem
+        C.MdiParent = Me
+        C.Show()
+    End Sub
+
+    Private Sub EinvCopy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EinvCopy.Click
+        Dim frm1 As New EINV
+        frm1.MdiParent = Me
+        frm1.Show()
+    End Sub
+
     Private Sub DocumentNoInitilizationToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DocumentNoInitilizationToolStripMenuItem.Click
         Dim p As New VoucherInit
         p.MdiParent = Me
@@ -656,6 +668,12 @@ Partial Public Class Mainform
 
     Private Sub BackupToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BackupToolStripMenuItem.Click
         Dim frm1 As New Backup
+        frm1.MdiParent = Me
+        frm1.Show()
+    End Sub
+
+    Private Sub Ecrncopy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Ecrncopy.Click
+        Dim frm1 As New ECRN
         frm1.MdiParent = Me
         frm1.Show()
     End Sub

@@ -51,20 +51,6 @@ Partial Public Class Mainform
 
     End Sub
 
-    ' from Mainform.4.vb: Tfrcopy
-    Private Sub TransferCopyToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TransferCopyToolStripMenuItem.Click
-        Dim form As New Tfrcopy
-        form.MdiParent = Me
-        form.Show()
-    End Sub
-
-    ' from Mainform.4.vb: Tfrcancel
-    Private Sub TransferCancelToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TransferCancelToolStripMenuItem.Click
-        Dim form As New Tfrcancel
-        form.MdiParent = Me
-        form.Show()
-    End Sub
-
     ' from Mainform.4.vb: PurchaseRegNew
     Private Sub PurchaseRegisterToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PurchaseRegisterToolStripMenuItem.Click
         ' The purchase register in the purchase menu opens PurchaseRegNew. The accounts purchase
@@ -178,27 +164,6 @@ Partial Public Class Mainform
         Dim frm1 As PoAnalysis = New PoAnalysis()
         frm1.MdiParent = Me
         frm1.Show()
-    End Sub
-
-    ' from Mainform.5.vb: EINV
-    Private Sub EinvCopy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EinvCopy.Click
-        Dim frm1 As New EINV
-        frm1.MdiParent = Me
-        frm1.Show()
-    End Sub
-
-    ' from Mainform.5.vb: ECRN
-    Private Sub Ecrncopy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Ecrncopy.Click
-        Dim frm1 As New ECRN
-        frm1.MdiParent = Me
-        frm1.Show()
-    End Sub
-
-    ' from Mainform.5.vb: Redeem
-    Private Sub RedeemPointToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RedeemPointToolStripMenuItem.Click
-        Dim C As New Redeem
-        C.MdiParent = Me
-        C.Show()
     End Sub
 
 End Class
