@@ -1,9 +1,9 @@
-' Stand-in for the DBService web service: the web methods of the sales registers (Inventory > Reports
-' > Sales Reports): Billwise Sales, the DC, transfer, sales return and quotation registers (summary, a
-' document's lines, and detailed), Quotation Status and the Cancelled Bills report. They are given
-' the inventory catalog; the documents (salhead/saldet, dcsalhead/dcsaldet, tfrhead/tfrdet,
-' srethead/sretdet, quothead/quotdet of sql/accounts.Sales.sql) are in the accounts catalog of the
-' same year (SalesCon, Service.SalesReports.vb).
+' Stand-in for the DBService web service: the web methods of the sales registers (Inventory >
+' Reports > Sales Reports): Billwise Sales, the DC, transfer, sales return and quotation registers
+' (summary, a document's lines, and detailed), Quotation Status and the Cancelled Bills report
+' (bills and transfers). They are given the inventory catalog; the documents (salhead/saldet,
+' dcsalhead/dcsaldet, tfrhead/tfrdet, srethead/sretdet, quothead/quotdet of sql/accounts.Sales.sql)
+' are in the accounts catalog of the same year (SalesCon, Service.SalesReports.vb).
 Namespace allaNia.DBService
 Partial Public Class DBService
 
@@ -111,12 +111,18 @@ Partial Public Class DBService
             "f", StmDate(Dtf), "t", StmDate(Dtt).AddDays(1), "bc", Trim(BRCOD), "opt", Opt)
     End Function
 
-    ''' <summary>Cancelled Bills (CancelledReport): the sales bills of the period that fsCancelBill flagged 'C'.</summary>
+    ''' <summary>
+    ''' Cancelled Bills (CancelledReport): the sales bills (fsCancelBill) and branch transfers
+    ''' (fsCancelTFRBill) of the period flagged 'C', by date.
+    ''' </summary>
     Public Function GetCancelledBill(ByVal sConnStr As String, ByVal FromDt As String, ByVal ToDt As String, ByVal BRCOD As String, ByVal WsName As String, ByVal WsPwd As String) As DataSet
-        Return GetDataSet(SalesCon(sConnStr), "select h.sh_id as ""Id"", h.sh_no as ""BillNo"", to_char(h.sh_dt, 'DD/MM/YYYY') as ""Date"", " &
-            "coalesce(nullif(h.sh_name, ''), h.sh_cucod) as ""Party"", coalesce(h.sh_place, '') as ""Place"", coalesce(h.sh_amt, 0) as ""Amount"", " &
-            "coalesce(h.sh_tax, 0) + coalesce(h.sh_cess, 0) as ""Tax"", " & SalesNet & " as ""Net"", h.sh_usr as ""User"", h.sh_rem as ""Remark"" " &
-            "from salhead h where h.sh_dt >= @f and h.sh_dt < @t and (@bc = '' or h.sh_brcod = @bc) and h.sh_flg = 'C' order by h.sh_dt, h.sh_id",
+        Dim Cols As String = "h.sh_id as ""Id"", h.sh_no as ""BillNo"", h.sh_dt, coalesce(nullif(h.sh_name, ''), h.sh_cucod) as ""Party"", " &
+            "coalesce(h.sh_place, '') as ""Place"", coalesce(h.sh_amt, 0) as ""Amount"", coalesce(h.sh_tax, 0) + coalesce(h.sh_cess, 0) as ""Tax"", " &
+            SalesNet & " as ""Net"", h.sh_usr as ""User"", h.sh_rem as ""Remark"" "
+        Dim Cancelled As String = "h where h.sh_dt >= @f and h.sh_dt < @t and (@bc = '' or h.sh_brcod = @bc) and h.sh_flg = 'C'"
+        Return GetDataSet(SalesCon(sConnStr), "select c.""Type"", c.""Id"", c.""BillNo"", to_char(c.sh_dt, 'DD/MM/YYYY') as ""Date"", c.""Party"", c.""Place"", " &
+            "c.""Amount"", c.""Tax"", c.""Net"", c.""User"", c.""Remark"" from (select 'Sales' as ""Type"", " & Cols & "from salhead " & Cancelled &
+            " union all select 'Branch Transfer', " & Cols & "from tfrhead " & Cancelled & ") c order by c.sh_dt, c.""Type"", c.""Id""",
             "f", StmDate(FromDt), "t", StmDate(ToDt).AddDays(1), "bc", Trim(BRCOD))
     End Function
 End Class
