@@ -357,7 +357,7 @@ Partial Public Class DBService
     ''' <summary>The next purchase return voucher number.</summary>
     Public Function fDGetTpretVou(ByVal sCons As String, ByVal Wusr As String, ByVal Wpwd As String) As Double
         Using Cn As NpgsqlConnection = Connect(sCons)
-            Return CDbl(Scalar(Cn, "select coalesce(max(rh_vn), 0) + 1 from tprethead"))
+            Return CDbl(Scalar(Cn, "select coalesce(max(trh_vn), 0) + 1 from tprethead"))
         End Using
     End Function
 End Class
