@@ -360,5 +360,230 @@ Partial Public Class DBService
             Return CDbl(Scalar(Cn, "select coalesce(max(trh_vn), 0) + 1 from tprethead"))
         End Using
     End Function
+#Region "Purchase bills (GRN)"
+    ''' <summary>The next GRN entry voucher number.</summary>
+    Public Function fDGetTRctVou(ByVal sCons As String, ByVal wusr As String, ByVal wpwd As String) As Double
+        Using Cn As NpgsqlConnection = Connect(sCons)
+            Return CDbl(Scalar(Cn, "select coalesce(max(trh_vn), 0) + 1 from trcthead"))
+        End Using
+    End Function
+
+    ''' <summary>A date the client sent (XmlSerializer or DataTable.WriteXml text), or Nothing.</summary>
+    Private Shared Function PurDate(ByVal S As String) As Object
+        If Trim(S) = "" Then Return Nothing
+        Return XmlConvert.ToDateTime(Trim(S), XmlDateTimeSerializationMode.Unspecified)
+    End Function
+
+    ''' <summary>The columns of a GRN line: trctdet's column (the client's TRD_ name), numeric, whole, date or text.</summary>
+    Private Shared ReadOnly GrnCols()() As String = {
+        New String() {"trd_sno", "i"}, New String() {"trd_pc", ""}, New String() {"trd_pmid", "n"}, New String() {"trd_mbarcode", ""},
+        New String() {"trd_qty", "n"}, New String() {"trd_unp", ""}, New String() {"trd_bun", "n"}, New String() {"trd_batch", ""},
+        New String() {"trd_exp", "d"}, New String() {"trd_ptax", "n"}, New String() {"trd_tps", "n"}, New String() {"trd_prt", "n"},
+        New String() {"trd_tot", "n"}, New String() {"trd_mrpmar", "n"}, New String() {"trd_mrp", "n"}, New String() {"trd_srtmar", "n"},
+        New String() {"trd_srt", "n"}, New String() {"trd_god", ""}, New String() {"trd_frq", "n"}, New String() {"trd_repl", "n"},
+        New String() {"trd_dis", "n"}, New String() {"trd_dis2", "n"}, New String() {"trd_adddisamt", "n"}, New String() {"trd_sho", "n"},
+        New String() {"trd_ocod", ""}, New String() {"trd_disamt", "n"}, New String() {"trd_taxamt", "n"}, New String() {"trd_net", "n"},
+        New String() {"trd_cess", "n"}, New String() {"trd_cess2", "n"}, New String() {"trd_hsn", ""}, New String() {"trd_txble", "n"},
+        New String() {"trd_sgstamt", "n"}, New String() {"trd_cgstamt", "n"}, New String() {"trd_igstamt", "n"},
+        New String() {"trd_cessamt", "n"}, New String() {"trd_cessamt2", "n"}}
+
+    ''' <summary>Inserts the lines of Det (DocumentElement/Table, rows with a TRD_PC) into Table for voucher Vn, the columns Cols.</summary>
+    Private Sub PurLines(ByVal Cn As NpgsqlConnection, ByVal Table As String, ByVal Cols()() As String, ByVal Vn As Integer, ByVal Det As String)
+        Dim Names As String = String.Join(", ", Cols.Select(Function(C) C(0)))
+        Dim Vals As String = String.Join(", ", Cols.Select(Function(C) "@" & C(0)))
+        For Each R As XmlData In TableRows(Det)
+            If R.Text("TRD_PC") = "" Then Continue For
+            Dim P As New List(Of Object) From {"vn", Vn}
+            For Each C As String() In Cols
+                P.Add(C(0))
+                Select Case C(1)
+                    Case "n" : P.Add(R.Num(C(0)))
+                    Case "i" : P.Add(R.Int(C(0)))
+                    Case "d" : P.Add(PurDate(R.Text(C(0))))
+                    Case Else : P.Add(R.Text(C(0)))
+                End Select
+            Next
+            Run(Cn, "insert into " & Table & " (trd_vn, " & Names & ") values (@vn, " & Vals & ")", P.ToArray())
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Saves a GRN entry (Ts: ClassGRct; Orddet: its lines; Adjdet: the account grid's and add/less
+    ''' grid's rows, ac_typ 0 and 1) under its voucher number, replacing what that voucher held.
+    ''' Returns the voucher number.
+    ''' </summary>
+    Public Function fbAddRctIMPORT(ByVal Ts As String, ByVal sCons As String, ByVal Orddet As String, ByVal Adjdet As String, ByVal wusr As String, ByVal wpwd As String) As Double
+        Dim X As New XmlData(Ts)
+        Dim Vn As Integer = X.Int("Trhvn")
+        Using Cn As NpgsqlConnection = Connect(sCons)
+            Using Tx As NpgsqlTransaction = Cn.BeginTransaction()
+                If Vn <= 0 Then Vn = CInt(Scalar(Cn, "select coalesce(max(trh_vn), 0) + 1 from trcthead"))
+                Run(Cn, "delete from trctdet where trd_vn = @vn", "vn", Vn)
+                Run(Cn, "delete from trctadj where ra_vn = @vn", "vn", Vn)
+                Run(Cn, "delete from trcthead where trh_vn = @vn", "vn", Vn)
+                Run(Cn, "insert into trcthead (trh_vn, trh_brcod, trh_dt, trh_bdt, trh_rn, trh_sup, trh_typ, trh_fri, trh_odis, trh_exp, trh_ordno, trh_add, " &
+                    "trh_less, trh_tot, trh_disamt, trh_taxamt, trh_coi, trh_crp, trh_craccode, trh_remark, trh_curcod, trh_currate, trh_importid, trh_importtype, " &
+                    "trh_import, trh_usr) values (@vn, @br, now(), @bdt, @rn, @sup, @typ, @fri, @odis, @exp, @ord, @add, @less, @tot, @dis, @tax, @coi, @crp, @cr, " &
+                    "@rem, @cur, @rate, @iid, @ityp, @imp, @usr)",
+                    "vn", Vn, "br", X.Text("Trhbc"), "bdt", PurDate(X.Text("Trhbilldt")), "rn", X.Text("Trhbillno"), "sup", X.Text("Trhsucod"),
+                    "typ", X.Int("Trhtyp"), "fri", X.Num("TrhFri"), "odis", X.Num("Odisper"), "exp", X.Num("TrhExp"), "ord", X.Text("TrhOrdNo"),
+                    "add", X.Num("TrhAdd"), "less", X.Num("Trhless"), "tot", X.Num("TrhTot"), "dis", X.Num("TrhDisamt"), "tax", X.Num("TrhTaxamt"),
+                    "coi", X.Num("Coi"), "crp", X.Int("TrhCrp"), "cr", X.Text("CrAcCode"), "rem", X.Text("TrhRemark"), "cur", X.Int("TrhCurcod"),
+                    "rate", X.Num("TrhCurrate"), "iid", X.Num("ImportId"), "ityp", X.Int("ImportType"), "imp", X.Int("TrhImport"), "usr", wusr)
+                PurLines(Cn, "trctdet", GrnCols, Vn, Orddet)
+                For Each R As XmlData In TableRows(Adjdet)
+                    If R.Text("ac_cod") = "" OrElse R.Num("ac_amt") = 0 Then Continue For
+                    Run(Cn, "insert into trctadj (ra_vn, ra_accod, ra_acid, ra_amt, ra_opc, ra_opcid, ra_rem, ra_typ) values (@vn, @cod, @acid, @amt, @opc, @opcid, @rem, @typ)",
+                        "vn", Vn, "cod", R.Text("ac_cod"), "acid", R.Num("ac_acid"), "amt", R.Num("ac_amt"), "opc", R.Text("ac_opc"), "opcid", R.Num("ac_opcid"),
+                        "rem", R.Text("ac_rem"), "typ", R.Int("ac_typ"))
+                Next
+                Tx.Commit()
+            End Using
+        End Using
+        Return Vn
+    End Function
+
+    ''' <summary>The GRN entry DVn: its head with the supplier's name (su_nm), and in RsDet its lines with the product's name.</summary>
+    Public Function fvGetTRct(ByVal sCons As String, ByVal DVn As Double, ByRef RsDet As DataSet, ByVal wusr As String, ByVal wpwd As String) As DataSet
+        Using Cn As NpgsqlConnection = Connect(sCons)
+            RsDet = Fill(Cn, "select d.*, pm_nm as ""PM_NM"" from trctdet d left join promas on pm_cod = d.trd_pc where d.trd_vn = @vn order by d.trd_sno, d.trd_id", "",
+                New Object() {"vn", CInt(DVn)})
+            Return Fill(Cn, "select h.*, ac_nm as su_nm from trcthead h left join acmas on ac_cod = h.trh_sup where h.trh_vn = @vn", "", New Object() {"vn", CInt(DVn)})
+        End Using
+    End Function
+
+    ''' <summary>The account and add/less rows of the GRN entry DVn, with the names of their accounts (ac_nm, ac_opcnm).</summary>
+    Public Function fvGetRctAdj(ByVal sCons As String, ByVal DVn As Double, ByVal wusr As String, ByVal wpwd As String) As DataSet
+        Return GetDataSet(sCons, "select r.*, a.ac_nm, o.ac_nm as ac_opcnm from trctadj r left join acmas a on a.ac_cod = r.ra_accod " &
+            "left join acmas o on o.ac_cod = r.ra_opc where r.ra_vn = @vn order by r.ra_id", "vn", CInt(DVn))
+    End Function
+
+    ''' <summary>The GRN (st_vn) that already holds the supplier's bill BILLNO of date BDT; none when it is new.</summary>
+    Public Function fvCHECKDUPPURCHASE(ByVal sConnStr As String, ByVal SUPCOD As String, ByVal BDT As String, ByVal BILLNO As String, ByVal wusr As String, ByVal wpwd As String) As DataSet
+        Return GetDataSet(sConnStr, "select rh_grn as st_vn from rcthead where rh_sup = @sup and rh_rn = @no and rh_bdt::date = @bdt and rh_flg <> 'C'",
+            "sup", Trim(SUPCOD), "no", Trim(BILLNO), "bdt", StmDate(BDT).Date)
+    End Function
+
+    ''' <summary>The id of the account of code Cod, or Nothing.</summary>
+    Private Function PurAcid(ByVal Cn As NpgsqlConnection, ByVal Cod As String) As Object
+        If Trim(Cod) = "" Then Return Nothing
+        Return Scalar(Cn, "select ac_id from acmas where ac_cod = @cod", "cod", Trim(Cod))
+    End Function
+
+    ''' <summary>Adds Amt to account Cod's amount in the list (kept in the order accounts first come).</summary>
+    Private Shared Sub PurSum(ByVal Lst As List(Of KeyValuePair(Of String, Double)), ByVal Cod As String, ByVal Amt As Double)
+        Dim I As Integer = Lst.FindIndex(Function(K) String.Equals(K.Key, Cod, StringComparison.OrdinalIgnoreCase))
+        If I < 0 Then
+            Lst.Add(New KeyValuePair(Of String, Double)(Cod, Amt))
+        Else
+            Lst(I) = New KeyValuePair(Of String, Double)(Lst(I).Key, Lst(I).Value + Amt)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Posts the saved GRN entry (Ts: ClassGRct, its Trhvn) as the branch's next GRN on date Dt: each
+    ''' line becomes a stock batch (stomas, in loose units: packs times TRD_BUN) and a GRN line; the
+    ''' purchase voucher '04' of the ledger credits the supplier (or the entry's credit account) on
+    ''' line 0 with the bill's net and debits each product's purchase account (PM_PUACCOD, else the
+    ''' tax rate's TX_PUCOD) with its taxable value, the rate's GST input accounts (else the purchase
+    ''' account) with the tax and the add/less accounts with their amounts; each account-grid row
+    ''' debits its account and credits the account paid through. The entry is then removed. Returns
+    ''' "Purchase Updated. GRN No: n" (the form shows what follows the 26th character), or "Error ...".
+    ''' </summary>
+    Public Function fsUpdatePurchase(ByVal Ts As String, ByVal sCons As String, ByVal Usr As String, ByVal Decpos As Integer, ByVal Dt As String, ByVal Acpupro As String, ByVal Acbasepro As String, ByVal Orddet As String, ByVal wusr As String, ByVal wpwd As String) As String
+        Dim X As New XmlData(Ts)
+        Dim Vn As Integer = X.Int("Trhvn")
+        Dim Pdt As Date = StmDate(Dt)
+        Dim Dp As Integer = Math.Max(Decpos, 0)
+        Try
+            Using Cn As NpgsqlConnection = Connect(sCons)
+                Using Tx As NpgsqlTransaction = Cn.BeginTransaction()
+                    Dim Hd As DataTable = Fill(Cn, "select * from trcthead where trh_vn = @vn", "", New Object() {"vn", Vn}).Tables(0)
+                    If Hd.Rows.Count = 0 Then Return "Error GRN entry " & Vn & " not saved"
+                    Dim H As DataRow = Hd.Rows(0)
+                    Dim Brcod As String = Convert.ToString(H("trh_brcod"))
+                    Dim Brid As Object = Scalar(Cn, "select br_id from brmas where br_cod = @br", "br", Brcod)
+                    Dim Sup As String = Convert.ToString(H("trh_sup"))
+                    Dim Suid As Object = PurAcid(Cn, Sup)
+                    Dim Rn As String = Convert.ToString(H("trh_rn"))
+                    Dim Bdt As Object = If(IsDBNull(H("trh_bdt")), CObj(Pdt), H("trh_bdt"))
+                    Dim Grn As String = CStr(Scalar(Cn, "select (coalesce(max(rh_grn::text::numeric), 0) + 1)::text from rcthead where rh_brcod = @br and rh_grn ~ '^[0-9]{1,18}$'", "br", Brcod))
+                    Dim Rhid As Integer = CInt(Scalar(Cn, "insert into rcthead (rh_grn, rh_vn, rh_brcod, rh_dt, rh_bdt, rh_rn, rh_sup, rh_suid, rh_typ, rh_tot, rh_disamt, rh_taxamt, " &
+                        "rh_add, rh_less, rh_exp, rh_coi, rh_ordno, rh_craccode, rh_remark, rh_curcod, rh_currate, rh_usr) select @grn, trh_vn, trh_brcod, @dt, @bdt, trh_rn, trh_sup, @suid, " &
+                        "trh_typ, trh_tot, trh_disamt, trh_taxamt, trh_add, trh_less, trh_exp, trh_coi, trh_ordno, trh_craccode, trh_remark, trh_curcod, trh_currate, @usr " &
+                        "from trcthead where trh_vn = @vn returning rh_id", "grn", Grn, "dt", Pdt, "bdt", Bdt, "suid", Suid, "usr", Usr, "vn", Vn))
+                    Dim Debits As New List(Of KeyValuePair(Of String, Double))
+                    Dim Lines As DataTable = Fill(Cn, "select d.*, p.pm_id, coalesce(nullif(p.pm_un, 0), 1) as pm_un, coalesce(p.pm_puaccod, '') as pm_puaccod, t.tx_pucod, " &
+                        "t.tx_sgstpuac, t.tx_cgstpuac, t.tx_igstpuac from trctdet d join promas p on p.pm_cod = d.trd_pc left join ptxmas t on t.tx_per = d.trd_ptax " &
+                        "where d.trd_vn = @vn order by d.trd_sno, d.trd_id", "", New Object() {"vn", Vn}).Tables(0)
+                    If Lines.Rows.Count = 0 Then Return "Error GRN entry " & Vn & " has no lines"
+                    For Each L As DataRow In Lines.Rows
+                        Dim Bun As Double = If(CDbl(L("trd_bun")) = 0, 1, CDbl(L("trd_bun")))
+                        Dim Loose As Double = (CDbl(L("trd_qty")) + CDbl(L("trd_frq")) + CDbl(L("trd_repl"))) * Bun
+                        Dim Txble As Double = CDbl(L("trd_tot")) - CDbl(L("trd_disamt")) + CDbl(L("trd_adddisamt"))
+                        Dim Nrt As Double = If(Loose = 0, 0, (Txble + CDbl(L("trd_taxamt"))) / Loose)
+                        Dim Exp As Object = Nothing
+                        If Not IsDBNull(L("trd_exp")) AndAlso CDate(L("trd_exp")).Year > 1900 Then Exp = CDate(L("trd_exp")).ToString("dd-MM-yyyy")
+                        Dim Stid As Integer = CInt(Scalar(Cn, "insert into stomas (st_cod, st_pmid, st_brcod, st_brid, st_god, st_qty, st_un, st_prt, st_nrt, st_srt, st_mrp, st_tps, st_ptax, " &
+                            "st_fq, st_repl, st_sho, st_rn, st_bdt, st_dt, st_vn, st_tc, st_sup, st_suid, st_barcode, st_mbarcode, st_exp, st_bn) values (@pc, @pmid, @br, @brid, @god, @q, @un, " &
+                            "@prt, @nrt, @srt, @mrp, @tps, @ptax, @fq, @repl, @sho, @rn, @bdt, @dt, @grn, 'GR', @sup, @suid, @bar, @bar, @exp, @bn) returning st_id",
+                            "pc", L("trd_pc"), "pmid", L("pm_id"), "br", Brcod, "brid", Brid, "god", L("trd_god"), "q", Loose, "un", L("pm_un"), "prt", L("trd_prt"),
+                            "nrt", Nrt, "srt", L("trd_srt"), "mrp", L("trd_mrp"), "tps", L("trd_tps"), "ptax", L("trd_ptax"), "fq", L("trd_frq"), "repl", L("trd_repl"),
+                            "sho", L("trd_sho"), "rn", Rn, "bdt", Bdt, "dt", Pdt, "grn", Grn, "sup", Sup, "suid", Suid, "bar", L("trd_mbarcode"), "exp", Exp, "bn", L("trd_batch")))
+                        Run(Cn, "insert into rctdet (rd_rhid, rd_grn, rd_brcod, rd_dt, rd_sno, rd_pc, rd_pmid, rd_qty, rd_frq, rd_bun, rd_prt, rd_nrt, rd_mrp, rd_srt, rd_ptax, rd_tps, " &
+                            "rd_dis, rd_tot, rd_disamt, rd_taxamt, rd_cess, rd_batch, rd_exp, rd_hsn, rd_stid) select @rhid, @grn, @br, @dt, trd_sno, trd_pc, @pmid, trd_qty, trd_frq, trd_bun, " &
+                            "trd_prt, @nrt, trd_mrp, trd_srt, trd_ptax, trd_tps, trd_dis, trd_tot, trd_disamt, trd_taxamt, trd_cess, trd_batch, trd_exp, trd_hsn, @stid from trctdet where trd_id = @id",
+                            "rhid", Rhid, "grn", Grn, "br", Brcod, "dt", Pdt, "pmid", L("pm_id"), "nrt", Nrt, "stid", Stid, "id", L("trd_id"))
+                        Dim Pu As String = CStr(L("pm_puaccod"))
+                        If Trim(Pu) = "" Then Pu = Convert.ToString(L("tx_pucod"))
+                        If Trim(Pu) = "" Then Return "Error No purchase account for product " & CStr(L("trd_pc"))
+                        PurSum(Debits, Pu, Txble)
+                        Dim Gst As Double = 0
+                        For Each G As String() In {New String() {"trd_sgstamt", "tx_sgstpuac"}, New String() {"trd_cgstamt", "tx_cgstpuac"}, New String() {"trd_igstamt", "tx_igstpuac"}}
+                            If CDbl(L(G(0))) = 0 Then Continue For
+                            Gst += CDbl(L(G(0)))
+                            PurSum(Debits, If(Trim(Convert.ToString(L(G(1)))) = "", Pu, Convert.ToString(L(G(1)))), CDbl(L(G(0))))
+                        Next
+                        If CDbl(L("trd_taxamt")) - Gst <> 0 Then PurSum(Debits, Pu, CDbl(L("trd_taxamt")) - Gst)
+                    Next
+                    Dim Adj As DataTable = Fill(Cn, "select * from trctadj where ra_vn = @vn order by ra_id", "", New Object() {"vn", Vn}).Tables(0)
+                    For Each R As DataRow In Adj.Rows
+                        If CInt(R("ra_typ")) = 1 Then PurSum(Debits, CStr(R("ra_accod")), CDbl(R("ra_amt")))
+                    Next
+                    If CDbl(H("trh_less")) <> 0 Then PurSum(Debits, Debits(0).Key, -CDbl(H("trh_less")))
+                    If CDbl(H("trh_coi")) <> 0 Then PurSum(Debits, "COI", CDbl(H("trh_coi")))
+                    Dim Net As Double = Math.Round(Debits.Sum(Function(K) Math.Round(K.Value, Dp)), Dp)
+                    Dim Cr As String = If(Trim(Convert.ToString(H("trh_craccode"))) = "", Sup, Convert.ToString(H("trh_craccode")))
+                    Dim Lvn As Double = CDbl(Scalar(Cn, "select coalesce(max(le_vn), 0) + 1 from ledger where le_vtyp = '04'"))
+                    Dim Nar As String = "GRN " & Grn
+                    AddLedger(Cn, "04", Lvn, 0, Pdt, Cr, PurAcid(Cn, Cr), "2", Net, Rn, Nar, Pdt, Nothing, "", Bdt, "", "", Nothing, Brcod, Brid, Usr, Debits(0).Key, PurAcid(Cn, Debits(0).Key))
+                    Dim Sn As Integer = 0
+                    For Each K As KeyValuePair(Of String, Double) In Debits
+                        If Math.Round(K.Value, Dp) = 0 Then Continue For
+                        Sn += 1
+                        AddLedger(Cn, "04", Lvn, Sn, Pdt, K.Key, PurAcid(Cn, K.Key), "1", Math.Round(K.Value, Dp), Rn, Nar, Pdt, Nothing, "", Bdt, "", "", Nothing, Brcod, Brid, Usr, Cr, PurAcid(Cn, Cr))
+                    Next
+                    For Each R As DataRow In Adj.Rows
+                        If CInt(R("ra_typ")) <> 0 OrElse Trim(Convert.ToString(R("ra_opc"))) = "" Then Continue For
+                        Dim Ac As String = CStr(R("ra_accod")), Opc As String = CStr(R("ra_opc"))
+                        Sn += 1
+                        AddLedger(Cn, "04", Lvn, Sn, Pdt, Ac, PurAcid(Cn, Ac), "1", CDbl(R("ra_amt")), Rn, Convert.ToString(R("ra_rem")), Pdt, Nothing, "", Bdt, "", "", Nothing, Brcod, Brid, Usr, Opc, PurAcid(Cn, Opc))
+                        Sn += 1
+                        AddLedger(Cn, "04", Lvn, Sn, Pdt, Opc, PurAcid(Cn, Opc), "2", CDbl(R("ra_amt")), Rn, Convert.ToString(R("ra_rem")), Pdt, Nothing, "", Bdt, "", "", Nothing, Brcod, Brid, Usr, Ac, PurAcid(Cn, Ac))
+                    Next
+                    Run(Cn, "update rcthead set rh_amt = @net, rh_levn = @lvn where rh_id = @id", "net", Net, "lvn", Lvn, "id", Rhid)
+                    Run(Cn, "delete from trctdet where trd_vn = @vn", "vn", Vn)
+                    Run(Cn, "delete from trctadj where ra_vn = @vn", "vn", Vn)
+                    Run(Cn, "delete from trcthead where trh_vn = @vn", "vn", Vn)
+                    Tx.Commit()
+                    Return "Purchase Updated. GRN No: " & Grn
+                End Using
+            End Using
+        Catch ex As Exception
+            Console.Error.WriteLine("fsUpdatePurchase: " & ex.Message)
+            Return "Error " & ex.Message
+        End Try
+    End Function
+#End Region
 End Class
 End Namespace
