@@ -585,5 +585,167 @@ Partial Public Class DBService
         End Try
     End Function
 #End Region
+#Region "Purchase returns"
+    ''' <summary>The columns of a purchase return line: tpretdet's column (the client's TRD_ name), numeric, whole or text.</summary>
+    Private Shared ReadOnly PretCols()() As String = {
+        New String() {"trd_sno", "i"}, New String() {"trd_pc", ""}, New String() {"trd_qty", "n"}, New String() {"trd_unp", ""},
+        New String() {"trd_ptax", "n"}, New String() {"trd_tps", "n"}, New String() {"trd_prt", "n"}, New String() {"trd_mrp", "n"},
+        New String() {"trd_srt", "n"}, New String() {"trd_god", ""}, New String() {"trd_frq", "n"}, New String() {"trd_repl", "n"},
+        New String() {"trd_dis", "n"}, New String() {"trd_dis2", "n"}, New String() {"trd_sho", "n"}, New String() {"trd_tot", "n"},
+        New String() {"trd_ocod", ""}, New String() {"trd_disamt", "n"}, New String() {"trd_taxamt", "n"}, New String() {"trd_stid", "n"},
+        New String() {"trd_net", "n"}, New String() {"trd_pmid", "n"}, New String() {"trd_bun", "n"}, New String() {"trd_un", "n"},
+        New String() {"trd_sgstamt", "n"}, New String() {"trd_cgstamt", "n"}, New String() {"trd_igstamt", "n"}}
+
+    ''' <summary>
+    ''' Saves a purchase return being entered (Ts: ClassPret; Tdet: its lines, each with its stock
+    ''' batch TRD_STID) under its voucher number, replacing what that voucher held. Returns the
+    ''' voucher number.
+    ''' </summary>
+    Public Function fbAddPret(ByVal Ts As String, ByVal sCons As String, ByVal Tdet As String, ByVal Adjdet As String, ByVal wusr As String, ByVal wpwd As String) As Double
+        Dim X As New XmlData(Ts)
+        Dim Vn As Integer = X.Int("Trhvn")
+        Using Cn As NpgsqlConnection = Connect(sCons)
+            Using Tx As NpgsqlTransaction = Cn.BeginTransaction()
+                If Vn <= 0 Then Vn = CInt(Scalar(Cn, "select coalesce(max(trh_vn), 0) + 1 from tprethead"))
+                Run(Cn, "delete from tpretdet where trd_vn = @vn", "vn", Vn)
+                Run(Cn, "delete from tprethead where trh_vn = @vn", "vn", Vn)
+                Run(Cn, "insert into tprethead (trh_vn, trh_brcod, trh_dt, trh_bdt, trh_rn, trh_sup, trh_typ, trh_fri, trh_odis, trh_exp, trh_ordno, trh_add, trh_less, " &
+                    "trh_tot, trh_disamt, trh_taxamt, trh_coi, trh_crp, trh_rem, trh_acid, trh_usr) values (@vn, @br, now(), @bdt, @rn, @sup, @typ, @fri, @odis, @exp, @ord, " &
+                    "@add, @less, @tot, @dis, @tax, @coi, @crp, @rem, @acid, @usr)",
+                    "vn", Vn, "br", X.Text("Trhbc"), "bdt", PurDate(X.Text("Trhbilldt")), "rn", X.Text("Trhbillno"), "sup", X.Text("Trhsucod"), "typ", X.Int("Trhtyp"),
+                    "fri", X.Num("TrhFri"), "odis", X.Num("Odisper"), "exp", X.Num("TrhExp"), "ord", X.Text("TrhOrdNo"), "add", X.Num("TrhAdd"), "less", X.Num("Trhless"),
+                    "tot", X.Num("TrhTot"), "dis", X.Num("TrhDisamt"), "tax", X.Num("TrhTaxamt"), "coi", X.Num("Coi"), "crp", X.Int("TrhCrp"), "rem", X.Text("TrhRemark"),
+                    "acid", X.Num("Acid"), "usr", wusr)
+                PurLines(Cn, "tpretdet", PretCols, Vn, Tdet)
+                Tx.Commit()
+            End Using
+        End Using
+        Return Vn
+    End Function
+
+    ''' <summary>The purchase return being entered DVn: its head with the supplier's name (su_nm), and in RsDet its lines with the product's name.</summary>
+    Public Function fvGetTpret(ByVal sCons As String, ByVal DVn As Double, ByRef RsDet As DataSet, ByVal wusr As String, ByVal wpwd As String) As DataSet
+        Using Cn As NpgsqlConnection = Connect(sCons)
+            RsDet = Fill(Cn, "select d.*, pm_nm as ""PM_NM"" from tpretdet d left join promas on pm_cod = d.trd_pc where d.trd_vn = @vn order by d.trd_sno, d.trd_id", "",
+                New Object() {"vn", CInt(DVn)})
+            Return Fill(Cn, "select h.*, ac_nm as su_nm from tprethead h left join acmas on ac_cod = h.trh_sup where h.trh_vn = @vn", "", New Object() {"vn", CInt(DVn)})
+        End Using
+    End Function
+
+    ''' <summary>
+    ''' The batches of product code bought from supplier Sup, in every branch (ST_BRCOD): for a return
+    ''' (Opt 0) those with stock left, for a rate difference (Opt 1) all of them.
+    ''' </summary>
+    Public Function fvGetStockforPret(ByVal sCons As String, ByVal code As String, ByVal Sup As String, ByVal Opt As Integer, ByVal wusr As String, ByVal wpwd As String) As DataSet
+        Return GetDataSet(sCons, "select st_brcod as ""ST_BRCOD"", st_rn as ""ST_RN"", st_bdt as ""ST_BDT"", st_prt as ""ST_PRT"", st_mrp as ""ST_MRP"", st_qty as ""ST_QTY"", " &
+            "st_nrt as ""ST_NRT"", st_id as ""ST_ID"", st_barcode as ""ST_BARCODE"" from stomas where st_cod = @code and st_sup = @sup and (@opt <> 0 or coalesce(st_qty, 0) > 0) " &
+            "order by st_id", "code", Trim(code), "sup", Trim(Sup), "opt", Opt)
+    End Function
+
+    ''' <summary>
+    ''' Posts the saved purchase return (Ts: ClassPret, its Trhvn) as the branch's next return on date
+    ''' Dt: each line's batch gives back its packs (TRD_QTY plus free, times TRD_BUN, in loose
+    ''' units); the purchase return voucher '06' of the ledger debits the supplier on line 0 with the
+    ''' return's net and credits each product's purchase return account (PM_PRACCOD, else the tax
+    ''' rate's TX_PRCOD, else its purchase account) with its value and the rate's GST accounts (else
+    ''' that account) with the tax. The entry is then removed. Returns "Purchase Return No. : n" (the
+    ''' form reads the number from the 23rd character), or "Error ...".
+    ''' </summary>
+    Public Function fsUpdatePurchaseReturn(ByVal Ts As String, ByVal sCons As String, ByVal Usr As String, ByVal Decpos As Integer, ByVal Dt As String, ByVal Acpupro As String, ByVal Acbasepro As String, ByVal Acdb As String, ByVal Wusr As String, ByVal Acpostdet As String, ByVal Wpwd As String) As String
+        Dim X As New XmlData(Ts)
+        Dim Vn As Integer = X.Int("Trhvn")
+        Dim Pdt As Date = StmDate(Dt)
+        Dim Dp As Integer = Math.Max(Decpos, 0)
+        Try
+            Using Cn As NpgsqlConnection = Connect(sCons)
+                Using Tx As NpgsqlTransaction = Cn.BeginTransaction()
+                    Dim Hd As DataTable = Fill(Cn, "select * from tprethead where trh_vn = @vn", "", New Object() {"vn", Vn}).Tables(0)
+                    If Hd.Rows.Count = 0 Then Return "Error Purchase return " & Vn & " not saved"
+                    Dim H As DataRow = Hd.Rows(0)
+                    Dim Brcod As String = Convert.ToString(H("trh_brcod"))
+                    Dim Brid As Object = Scalar(Cn, "select br_id from brmas where br_cod = @br", "br", Brcod)
+                    Dim Sup As String = Convert.ToString(H("trh_sup"))
+                    Dim Rn As String = Convert.ToString(H("trh_rn"))
+                    Dim No As String = CStr(Scalar(Cn, "select (coalesce(max(rh_no::text::numeric), 0) + 1)::text from prethead where rh_brcod = @br and rh_no ~ '^[0-9]{1,18}$'", "br", Brcod))
+                    Dim Rhid As Integer = CInt(Scalar(Cn, "insert into prethead (rh_no, rh_vn, rh_brcod, rh_dt, rh_bdt, rh_rn, rh_sup, rh_suid, rh_tot, rh_disamt, rh_taxamt, rh_add, rh_less, " &
+                        "rh_rem, rh_usr) select @no, trh_vn, trh_brcod, @dt, coalesce(trh_bdt, @dt), trh_rn, trh_sup, @suid, trh_tot, trh_disamt, trh_taxamt, trh_add, trh_less, trh_rem, @usr " &
+                        "from tprethead where trh_vn = @vn returning rh_id", "no", No, "dt", Pdt, "suid", PurAcid(Cn, Sup), "usr", Usr, "vn", Vn))
+                    Dim Credits As New List(Of KeyValuePair(Of String, Double))
+                    Dim Lines As DataTable = Fill(Cn, "select d.*, p.pm_id, coalesce(p.pm_praccod, '') as pm_praccod, coalesce(p.pm_puaccod, '') as pm_puaccod, t.tx_prcod, " &
+                        "t.tx_sgstprac, t.tx_cgstprac, t.tx_igstprac from tpretdet d join promas p on p.pm_cod = d.trd_pc left join ptxmas t on t.tx_per = d.trd_ptax " &
+                        "where d.trd_vn = @vn order by d.trd_sno, d.trd_id", "", New Object() {"vn", Vn}).Tables(0)
+                    If Lines.Rows.Count = 0 Then Return "Error Purchase return " & Vn & " has no lines"
+                    For Each L As DataRow In Lines.Rows
+                        Dim Bun As Double = If(CDbl(L("trd_bun")) = 0, 1, CDbl(L("trd_bun")))
+                        Dim Loose As Double = (CDbl(L("trd_qty")) + CDbl(L("trd_frq"))) * Bun
+                        Run(Cn, "update stomas set st_qty = coalesce(st_qty, 0) - @q where st_id = @id", "q", Loose, "id", CInt(CDbl(L("trd_stid"))))
+                        Run(Cn, "insert into pretdet (rd_rhid, rd_no, rd_brcod, rd_dt, rd_sno, rd_pc, rd_pmid, rd_qty, rd_frq, rd_bun, rd_prt, rd_mrp, rd_ptax, rd_dis, rd_tot, " &
+                            "rd_disamt, rd_taxamt, rd_stid) select @rhid, @no, @br, @dt, trd_sno, trd_pc, @pmid, trd_qty, trd_frq, trd_bun, trd_prt, trd_mrp, trd_ptax, trd_dis, trd_tot, " &
+                            "trd_disamt, trd_taxamt, trd_stid from tpretdet where trd_id = @id", "rhid", Rhid, "no", No, "br", Brcod, "dt", Pdt, "pmid", L("pm_id"), "id", L("trd_id"))
+                        Dim Pr As String = CStr(L("pm_praccod"))
+                        If Trim(Pr) = "" Then Pr = Convert.ToString(L("tx_prcod"))
+                        If Trim(Pr) = "" Then Pr = CStr(L("pm_puaccod"))
+                        If Trim(Pr) = "" Then Return "Error No purchase return account for product " & CStr(L("trd_pc"))
+                        PurSum(Credits, Pr, CDbl(L("trd_tot")) - CDbl(L("trd_disamt")))
+                        Dim Gst As Double = 0
+                        For Each G As String() In {New String() {"trd_sgstamt", "tx_sgstprac"}, New String() {"trd_cgstamt", "tx_cgstprac"}, New String() {"trd_igstamt", "tx_igstprac"}}
+                            If CDbl(L(G(0))) = 0 Then Continue For
+                            Gst += CDbl(L(G(0)))
+                            PurSum(Credits, If(Trim(Convert.ToString(L(G(1)))) = "", Pr, Convert.ToString(L(G(1)))), CDbl(L(G(0))))
+                        Next
+                        If CDbl(L("trd_taxamt")) - Gst <> 0 Then PurSum(Credits, Pr, CDbl(L("trd_taxamt")) - Gst)
+                    Next
+                    If CDbl(H("trh_add")) - CDbl(H("trh_less")) <> 0 Then PurSum(Credits, Credits(0).Key, CDbl(H("trh_add")) - CDbl(H("trh_less")))
+                    Dim Net As Double = Math.Round(Credits.Sum(Function(K) Math.Round(K.Value, Dp)), Dp)
+                    Dim Lvn As Double = CDbl(Scalar(Cn, "select coalesce(max(le_vn), 0) + 1 from ledger where le_vtyp = '06'"))
+                    Dim Nar As String = "PURCHASE RETURN " & No
+                    AddLedger(Cn, "06", Lvn, 0, Pdt, Sup, PurAcid(Cn, Sup), "1", Net, No, Nar, Pdt, Nothing, "", Pdt, "", "", Nothing, Brcod, Brid, Usr, Credits(0).Key, PurAcid(Cn, Credits(0).Key))
+                    Dim Sn As Integer = 0
+                    For Each K As KeyValuePair(Of String, Double) In Credits
+                        If Math.Round(K.Value, Dp) = 0 Then Continue For
+                        Sn += 1
+                        AddLedger(Cn, "06", Lvn, Sn, Pdt, K.Key, PurAcid(Cn, K.Key), "2", Math.Round(K.Value, Dp), No, Nar, Pdt, Nothing, "", Pdt, "", "", Nothing, Brcod, Brid, Usr, Sup, PurAcid(Cn, Sup))
+                    Next
+                    Run(Cn, "update prethead set rh_amt = @net, rh_levn = @lvn where rh_id = @id", "net", Net, "lvn", Lvn, "id", Rhid)
+                    Run(Cn, "delete from tpretdet where trd_vn = @vn", "vn", Vn)
+                    Run(Cn, "delete from tprethead where trh_vn = @vn", "vn", Vn)
+                    Tx.Commit()
+                    Return "Purchase Return No. : " & No
+                End Using
+            End Using
+        Catch ex As Exception
+            Console.Error.WriteLine("fsUpdatePurchaseReturn: " & ex.Message)
+            Return "Error " & ex.Message
+        End Try
+    End Function
+
+    ''' <summary>The branch's purchase return Billno (not cancelled) for its debit note: one row per line, with the head (rh_id, rh_dt, rh_tot, rh_tax) and supplier.</summary>
+    Public Function fvRptPurchaseReturnDebitnote(ByVal sConnStr As String, ByVal Billno As String, ByVal Brcod As String, ByVal Typ As Integer, ByVal Wusr As String, ByVal Wpwd As String) As DataSet
+        Return GetDataSet(StockCon(sConnStr), "select h.rh_id, h.rh_no, h.rh_dt, h.rh_rn, h.rh_sup, a.ac_nm as su_nm, h.rh_tot - h.rh_disamt as rh_tot, h.rh_taxamt as rh_tax, " &
+            "h.rh_amt, d.rd_sno, d.rd_pc, p.pm_nm, d.rd_qty, d.rd_prt, d.rd_tot, d.rd_disamt, d.rd_taxamt from prethead h join pretdet d on d.rd_rhid = h.rh_id " &
+            "left join promas p on p.pm_cod = d.rd_pc left join acmas a on a.ac_cod = h.rh_sup where h.rh_no = @no and h.rh_brcod = @br and h.rh_flg <> 'C' order by d.rd_sno",
+            "no", Trim(Billno), "br", Trim(Brcod))
+    End Function
+
+    ''' <summary>
+    ''' Cancels the branch's purchase return sBillno (id DSalid): its batches take their packs back,
+    ''' its ledger voucher is removed and it is marked cancelled (rh_flg 'C'). Returns the message shown.
+    ''' </summary>
+    Public Function fsCancelPRET(ByVal sCons As String, ByVal sBillno As String, ByVal sBrcod As String, ByVal SUser As String, ByVal DSalid As Double, ByVal sBdt As String, ByVal acbase As String, ByVal wusr As String, ByVal wpwd As String) As String
+        Using Cn As NpgsqlConnection = Connect(StockCon(sCons))
+            Using Tx As NpgsqlTransaction = Cn.BeginTransaction()
+                Dim Lvn As Object = Scalar(Cn, "select rh_levn from prethead where rh_id = @id and rh_no = @no and rh_brcod = @br and rh_flg <> 'C'",
+                    "id", CInt(DSalid), "no", Trim(sBillno), "br", Trim(sBrcod))
+                If Lvn Is Nothing Then Return "Purchase Return " & Trim(sBillno) & " not found"
+                Run(Cn, "update stomas set st_qty = coalesce(st_qty, 0) + d.q from (select rd_stid, sum((rd_qty + rd_frq) * coalesce(nullif(rd_bun, 0), 1)) as q " &
+                    "from pretdet where rd_rhid = @id group by rd_stid) d where stomas.st_id = d.rd_stid", "id", CInt(DSalid))
+                Run(Cn, "delete from ledger where le_vtyp = '06' and le_vn = @vn", "vn", CDbl(Lvn))
+                Run(Cn, "update prethead set rh_flg = 'C', rh_usr = @usr where rh_id = @id", "usr", SUser, "id", CInt(DSalid))
+                Tx.Commit()
+            End Using
+        End Using
+        Return "Purchase Return " & Trim(sBillno) & " Cancelled"
+    End Function
+#End Region
 End Class
 End Namespace
