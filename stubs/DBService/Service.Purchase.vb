@@ -747,5 +747,88 @@ Partial Public Class DBService
         Return "Purchase Return " & Trim(sBillno) & " Cancelled"
     End Function
 #End Region
+#Region "Requests for proposal (RFP)"
+    ''' <summary>Writes the lines of Orddet (rows with a TRD_PC) as the RFP head Rhid's lines.</summary>
+    Private Sub RfpLines(ByVal Cn As NpgsqlConnection, ByVal Rhid As Integer, ByVal Orddet As String)
+        Run(Cn, "delete from rfpdet where rd_rhid = @id", "id", Rhid)
+        For Each R As XmlData In TableRows(Orddet)
+            If R.Text("TRD_PC") = "" Then Continue For
+            Dim Bun As Double = If(R.Num("TRD_BUN") = 0, 1, R.Num("TRD_BUN"))
+            Run(Cn, "insert into rfpdet (rd_rhid, rd_sno, rd_pmcod, rd_pmid, rd_qty, rd_bun, rd_rt, rd_rem) values (@id, @sno, @pc, @pmid, @qty, @bun, @rt, @rem)",
+                "id", Rhid, "sno", R.Int("TRD_SNO"), "pc", R.Text("TRD_PC"), "pmid", R.Num("TRD_PMID"), "qty", R.Num("TRD_QTY") * Bun, "bun", Bun,
+                "rt", R.Num("TRD_SRT"), "rem", R.Text("TRD_DES"))
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Saves a request for proposal (Ts: ClassBilling; Orddet: its lines): a new one (Billno "") is
+    ''' made once for each supplier ticked in SupDet (Sel, CODE, NAME), numbered on in the branch; an
+    ''' edited one (Billno) has its lines and head replaced, its supplier in DiagDet's CODE. Returns
+    ''' one row per request made (id, no, errmsg), id 0 with the message when nothing was made.
+    ''' </summary>
+    Public Function fsUpdateRFP(ByRef Ts As String, ByVal sCons As String, ByVal DT As String, ByVal Usr As String, ByVal Decpos As Integer, ByVal Orddet As String, ByVal SupDet As String, ByVal wusr As String, ByVal wpwd As String) As DataSet
+        Dim X As New XmlData(Ts)
+        Dim Res As New DataTable("Table")
+        Res.Columns.Add("id", GetType(Integer))
+        Res.Columns.Add("no", GetType(String))
+        Res.Columns.Add("errmsg", GetType(String))
+        Dim Ds As New DataSet
+        Ds.Tables.Add(Res)
+        Dim Br As String = X.Text("Brcod")
+        Dim Vdt As Object = PurDate(X.Text("Orderdate"))
+        Using Cn As NpgsqlConnection = Connect(sCons)
+            Using Tx As NpgsqlTransaction = Cn.BeginTransaction()
+                If X.Text("Billno") <> "" Then
+                    Dim Sup As String = ""
+                    Dim Diag As List(Of XmlData) = TableRows(X.Text("DiagDet"))
+                    If Diag.Count > 0 Then Sup = Diag(0).Text("CODE")
+                    Dim Id As Object = Scalar(Cn, "update rfphead set rh_vdt = @vdt, rh_sucod = @sup, rh_rc = @rc, rh_rem = @rem, rh_nar = @nar, rh_usr = @usr " &
+                        "where rh_no = @no and rh_brcod = @br and rh_flg <> '*' returning rh_id", "vdt", Vdt, "sup", Sup, "rc", X.Text("Rc"), "rem", X.Text("Remark"),
+                        "nar", X.Text("Nar"), "usr", Usr, "no", X.Text("Billno"), "br", Br)
+                    If Id Is Nothing Then
+                        Res.Rows.Add(0, "", "RFP " & X.Text("Billno") & " not found")
+                        Return Ds
+                    End If
+                    RfpLines(Cn, CInt(Id), Orddet)
+                    Res.Rows.Add(CInt(Id), X.Text("Billno"), "")
+                Else
+                    For Each S As XmlData In TableRows(SupDet)
+                        If S.Text("CODE") = "" OrElse LCase(S.Text("Sel")) <> "true" Then Continue For
+                        Dim No As String = CStr(Scalar(Cn, "select (coalesce(max(rh_no::text::numeric), 0) + 1)::text from rfphead where rh_brcod = @br and rh_no ~ '^[0-9]{1,18}$'", "br", Br))
+                        Dim Id As Integer = CInt(Scalar(Cn, "insert into rfphead (rh_no, rh_brcod, rh_dt, rh_vdt, rh_sucod, rh_rc, rh_rem, rh_nar, rh_usr) values " &
+                            "(@no, @br, now()::date, @vdt, @sup, @rc, @rem, @nar, @usr) returning rh_id", "no", No, "br", Br, "vdt", Vdt, "sup", S.Text("CODE"),
+                            "rc", X.Text("Rc"), "rem", X.Text("Remark"), "nar", X.Text("Nar"), "usr", Usr))
+                        RfpLines(Cn, Id, Orddet)
+                        Res.Rows.Add(Id, No, "")
+                    Next
+                    If Res.Rows.Count = 0 Then
+                        Res.Rows.Add(0, "", "No supplier selected")
+                        Return Ds
+                    End If
+                End If
+                Tx.Commit()
+            End Using
+        End Using
+        Return Ds
+    End Function
+
+    ''' <summary>The branch's request for proposal Billno: one row per line (RD_), each with its head (RH_), supplier and product names.</summary>
+    Public Function fvRptRFP(ByVal sConnStr As String, ByVal Billno As String, ByVal Brcod As String, ByVal wusr As String, ByVal wpwd As String) As DataSet
+        Return GetDataSet(StockCon(sConnStr), "select h.rh_id as ""RH_ID"", h.rh_no as ""RH_NO"", h.rh_dt as ""RH_DT"", h.rh_vdt as ""RH_VDT"", h.rh_sucod as ""RH_SUCOD"", " &
+            "a.ac_nm as ""SU_NM"", h.rh_rc as ""RH_RC"", h.rh_rem as ""RH_REM"", h.rh_flg as ""RH_FLG"", d.rd_sno as ""RD_SNO"", d.rd_pmcod as ""RD_PMCOD"", p.pm_nm as ""PM_NM"", " &
+            "d.rd_qty as ""RD_QTY"", d.rd_bun as ""RD_BUN"", d.rd_rt as ""RD_RT"", d.rd_rem as ""RD_REM"", d.rd_pmid as ""RD_PMID"" from rfphead h join rfpdet d on d.rd_rhid = h.rh_id " &
+            "left join acmas a on a.ac_cod = h.rh_sucod left join promas p on p.pm_cod = d.rd_pmcod where h.rh_no = @no and h.rh_brcod = @br order by d.rd_sno",
+            "no", Trim(Billno), "br", Trim(Brcod))
+    End Function
+
+    ''' <summary>Marks the branch's request for proposal sBillno (id DSalid) cancelled; returns the message shown.</summary>
+    Public Function fsCancelRFP(ByVal sCons As String, ByVal sBillno As String, ByVal sBrcod As String, ByVal SUser As String, ByVal DSalid As Double, ByVal sBdt As String, ByVal wusr As String, ByVal wpwd As String) As String
+        Using Cn As NpgsqlConnection = Connect(sCons)
+            If Run(Cn, "update rfphead set rh_flg = '*', rh_usr = @usr where rh_id = @id and rh_no = @no and rh_brcod = @br and rh_flg <> '*'",
+                    "usr", SUser, "id", CInt(DSalid), "no", Trim(sBillno), "br", Trim(sBrcod)) = 0 Then Return "RFP " & Trim(sBillno) & " not found"
+        End Using
+        Return "RFP " & Trim(sBillno) & " Cancelled"
+    End Function
+#End Region
 End Class
 End Namespace

@@ -77,9 +77,11 @@ Partial Public Class DBService
         End Using
     End Function
 
-    ' The list a stock report is chosen by: C companies (PM_CC), G groups (PM_IG), T sub groups (PM_SG).
+    ' The list a stock report is chosen by: C companies (PM_CC), G groups (PM_IG), T sub groups (PM_SG);
+    ' S the suppliers a request for proposal goes to (RFP).
     Private Function StockListOf(ByVal Opt As String) As String()
         Select Case UCase(Trim(Opt))
+            Case "S" : Return New String() {"(select * from acmas where ac_untyp = 'SC') s", "ac_cod", "ac_nm", ""}
             Case "G" : Return New String() {"genmas", "ge_cod", "ge_nm", "pm_ig"}
             Case "T" : Return New String() {"sgroup", "sg_cod", "sg_nm", "pm_sg"}
             Case Else : Return New String() {"commas", "cm_cod", "cm_nm", "pm_cc"}

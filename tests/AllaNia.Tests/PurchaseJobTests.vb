@@ -162,4 +162,38 @@ Public Class PurchaseJobTests
                    f.Close()
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub A_request_for_proposal_is_made_for_each_supplier_ticked()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Seed()
+                   Dim f = OpenFrom(Of RFP)(m.ReToolStripMenuItem)
+                   f.TxtRc.Text = "R01"
+                   f.KtFlex1.Row = 1
+                   f.KtFlex1.Col = 1
+                   f.KtFlex1.set_TextMatrix(1, 1, "PS2P1")
+                   Call_(f, "KtFlex1_KtValidate", f, EventArgs.Empty)
+                   f.KtFlex1.Col = 3
+                   f.KtFlex1.set_TextMatrix(1, 3, "4")
+                   Call_(f, "KtFlex1_KtValidate", f, EventArgs.Empty)
+                   f.BtnPrint.PerformClick()
+                   Dim sup = f.ListCom.Items.Cast(Of ListViewItem)().First(Function(i) i.SubItems(1).Text = "PS2SUP")
+                   sup.Checked = True
+                   Dim made = CInt(Scalar("select count(*) from rfphead where rh_sucod = 'PS2SUP'"))
+                   Ui.AnswerYes = True
+                   Try
+                       f.BtnSupOk.PerformClick()
+                   Finally
+                       Ui.AnswerYes = False
+                   End Try
+                   Assert.Equal(made + 1, CInt(Scalar("select count(*) from rfphead where rh_sucod = 'PS2SUP'")))
+                   Assert.Equal("4", Scalar("select d.rd_qty from rfphead h join rfpdet d on d.rd_rhid = h.rh_id where h.rh_sucod = 'PS2SUP' and d.rd_pmcod = 'PS2P1' order by h.rh_id desc"))
+                   ' The request is shown in the report viewer.
+                   Ui.Until(Function() Ui.Open(Of Rpt_Viewer)() IsNot Nothing)
+                   Ui.Open(Of Rpt_Viewer)().Close()
+                   f.AutoValidate = AutoValidate.Disable
+                   f.Close()
+               End Sub)
+    End Sub
 End Class

@@ -101,13 +101,13 @@ Partial Public Class PurchaseReturn
             .Item("ST_MRP").DefaultCellStyle.Format = "N" & Trim(Str(m_IDecpos))
 
 
-            .Item("st_qty").Width = 50
-            .Item("st_qty").HeaderText = "Qty"
-            .Item("st_qty").DisplayIndex = 4
-            .Item("st_qty").ReadOnly = True
-            .Item("st_qty").HeaderCell.Style.Alignment = DataGridViewContentAlignment.BottomRight
-            .Item("st_qty").DefaultCellStyle.Alignment = DataGridViewContentAlignment.BottomRight
-            .Item("st_qty").DefaultCellStyle.Format = "N0"
+            .Item("ST_QTY").Width = 50
+            .Item("ST_QTY").HeaderText = "Qty"
+            .Item("ST_QTY").DisplayIndex = 4
+            .Item("ST_QTY").ReadOnly = True
+            .Item("ST_QTY").HeaderCell.Style.Alignment = DataGridViewContentAlignment.BottomRight
+            .Item("ST_QTY").DefaultCellStyle.Alignment = DataGridViewContentAlignment.BottomRight
+            .Item("ST_QTY").DefaultCellStyle.Format = "N0"
 
             .Item("ST_NRT").Width = 100
             .Item("ST_NRT").HeaderText = "Net.Rate"
