@@ -432,7 +432,6 @@ Partial Class PurchaseReturn
         Me.DtpBdt.CalendarForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
         Me.DtpBdt.DropDownAlign = System.Windows.Forms.LeftRightAlignment.Right
         Me.DtpBdt.Font = New System.Drawing.Font("Segoe UI Semibold", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.DtpBdt.CustomFormat = "dd/MM/yyyy"
         Me.DtpBdt.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.DtpBdt.Location = New System.Drawing.Point(351, 68)
         Me.DtpBdt.Name = "DtpBdt"
