@@ -830,5 +830,20 @@ Partial Public Class DBService
         Return "RFP " & Trim(sBillno) & " Cancelled"
     End Function
 #End Region
+#Region "Stock difference"
+    ''' <summary>
+    ''' The stock difference of the physical stock entries of branch Brcod posted on DT (yyyy/MM/dd):
+    ''' per product, the book stock the posting found and the stock counted, their values at cost,
+    ''' and the shortage or excess; Flg 1 marks a product whose count differs from the book.
+    ''' </summary>
+    Public Function GetDiffListPOST(ByVal C As String, ByVal DT As String, ByVal Brcod As String) As DataSet
+        Return GetDataSet(StockCon(C), "select x.""Code"", x.""Product"", x.b as ""BookStockQty"", x.b * x.r as ""BookStockValue"", x.p as ""PhyStockQty"", " &
+            "x.p * x.r as ""PhyStockValue"", greatest(x.b - x.p, 0) as ""ShortQty"", greatest(x.b - x.p, 0) * x.r as ""ShortValue"", greatest(x.p - x.b, 0) as ""ExcessQty"", " &
+            "greatest(x.p - x.b, 0) * x.r as ""ExcessValue"", case when x.b <> x.p then 1 else 0 end as ""Flg"" from (select d.sd_pc as ""Code"", min(p.pm_nm) as ""Product"", " &
+            "sum(coalesce(d.sd_bqty, 0)) as b, sum(d.sd_qty) as p, max(coalesce(d.sd_rate, 0)) as r from stkentry h join stkentrydet d on d.sd_vn = h.sh_vn and d.sd_brcod = h.sh_brcod " &
+            "left join promas p on p.pm_cod = d.sd_pc where h.sh_uflg = 'Y' and h.sh_dt::date = @dt and h.sh_brcod = @br group by d.sd_pc) x order by x.""Product""",
+            "dt", StmDate(DT).Date, "br", Trim(Brcod))
+    End Function
+#End Region
 End Class
 End Namespace

@@ -196,4 +196,28 @@ Public Class PurchaseJobTests
                    f.Close()
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub The_stock_difference_list_shows_a_posted_counts_shortage()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Dim Srv As New DBService.DBService With {.Url = m_URL}
+                   For Each s In {"insert into promas (pm_cod, pm_nm, pm_un) select 'PS2P3', 'PS2 TOWEL', 1 where not exists (select 1 from promas where pm_cod = 'PS2P3')",
+                                  "delete from stkentrydet where sd_vn = 9201 and sd_brcod = 'HO'", "delete from stkentry where sh_vn = 9201 and sh_brcod = 'HO'",
+                                  "insert into stkentry (sh_vn, sh_brcod, sh_dt, sh_uflg) values (9201, 'HO', '2026-11-05', 'Y')",
+                                  "insert into stkentrydet (sd_vn, sd_brcod, sd_sno, sd_pc, sd_qty, sd_bqty, sd_rate) values (9201, 'HO', 1, 'PS2P3', 7, 10, 5)"}
+                       Assert.True(Srv.fbUPDAquery(m_Constring, s, "", ""), s)
+                   Next
+                   Dim f = OpenFrom(Of Difflist)(m.StockDifferenceListToolStripMenuItem)
+                   f.DtpFr.Value = New Date(2026, 11, 5)
+                   f.txtBc.Text = "HO"
+                   f.BtnOk.PerformClick()
+                   Dim t = CType(GridSource(f), DataTable)
+                   Dim r = t.Select("Code = 'PS2P3'").Single()
+                   Assert.Equal(3.0, CDbl(r("ShortQty")))
+                   Assert.Equal(15.0, CDbl(r("ShortValue")))
+                   Assert.Equal(0.0, CDbl(r("ExcessQty")))
+                   f.Close()
+               End Sub)
+    End Sub
 End Class
