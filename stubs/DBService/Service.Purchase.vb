@@ -845,5 +845,13 @@ Partial Public Class DBService
             "dt", StmDate(DT).Date, "br", Trim(Brcod))
     End Function
 #End Region
+#Region "Branch customer orders"
+    ''' <summary>The customer orders pending on branch Brcod ("" every branch), with the names of the branch that raised each (FROMBRANCH) and of the branch it is raised on (TOBRANCH).</summary>
+    Public Function fvGetBRCusOrdPending(ByVal sCons As String, ByVal Brcod As String) As DataSet
+        Return GetDataSet(sCons, "select o.oh_brcod as ""OH_BRCOD"", f.br_nm as ""FROMBRANCH"", o.oh_orderno as ""OH_ORDERNO"", o.oh_ordt as ""OH_ORDT"", " &
+            "t.br_nm as ""TOBRANCH"", o.oh_id as ""OH_ID"", o.oh_orno as ""OH_ORNO"" from cusordhead o left join brmas f on f.br_cod = o.oh_brcod " &
+            "left join brmas t on t.br_cod = o.oh_tobrcod where o.oh_flg <> 'A' and (@br = '' or o.oh_tobrcod = @br) order by o.oh_ordt, o.oh_id", "br", Trim(Brcod))
+    End Function
+#End Region
 End Class
 End Namespace

@@ -220,4 +220,23 @@ Public Class PurchaseJobTests
                    f.Close()
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub Branch_request_lists_the_customer_orders_pending()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Dim Srv As New DBService.DBService With {.Url = m_URL}
+                   Dim s = "insert into cusordhead (oh_orno, oh_orderno, oh_brcod, oh_tobrcod, oh_ordt) select 9301, 'PS2-ORD', 'HO', 'HO', '2026-11-06' where not exists (select 1 from cusordhead where oh_orderno = 'PS2-ORD')"
+                   Assert.True(Srv.fbUPDAquery(m_Constring, s, "", ""), s)
+                   ' Branch Request's menu handler, as Mainform has it.
+                   Handler(m, "BranchRequestToolStripMenuItem_Click", m, EventArgs.Empty)
+                   Ui.Until(Function() Ui.Open(Of DownloadOrder)() IsNot Nothing)
+                   Dim f = Ui.Open(Of DownloadOrder)()
+                   Dim r = CType(f.DgvPend.DataSource, DataTable).Select("OrderNo = 'PS2-ORD'").Single()
+                   Assert.Equal("06/11/2026", CStr(r("Date")))
+                   Assert.Equal("9301", CStr(r("vouno")))
+                   Assert.Equal(Scalar("select br_nm from brmas where br_cod = 'HO'"), CStr(r("Branch")))
+                   f.Close()
+               End Sub)
+    End Sub
 End Class
