@@ -25,6 +25,7 @@ Module Program
         Listener.Prefixes.Add(Prefix)
         Listener.Start()
         Console.WriteLine("DBService stand-in listening on " & Prefix & "DBService.asmx")
+        Mail.Start()
         Do
             Dim Ctx As HttpListenerContext = Listener.GetContext()
             Threading.ThreadPool.QueueUserWorkItem(Sub(o) Answer(Ctx))

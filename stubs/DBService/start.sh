@@ -74,7 +74,8 @@ echo "$SUM" >"$ALLANIA_PGDATA.schema"
 # The service: build, then start in the background unless it already answers.
 if ! curl -s -o /dev/null "${URL}DBService.asmx"; then
     dotnet build "$HERE/DBService.vbproj" -c Release -v q -nologo -clp:NoSummary -o "$HERE/bin/out" >/dev/null
-    nohup dotnet "$HERE/bin/out/DBService.dll" "$URL" >"$LOGFILE" 2>&1 &
+    # OPENSSL_CONF: the mail stand-in (stubs/Mail) accepts the TLS 1.0 that the program's Mono client offers.
+    OPENSSL_CONF="$HERE/../Mail/openssl.cnf" nohup dotnet "$HERE/bin/out/DBService.dll" "$URL" >"$LOGFILE" 2>&1 &
     echo $! >"$PIDFILE"
     for i in $(seq 1 60); do
         curl -s -o /dev/null "${URL}DBService.asmx" && break

@@ -239,4 +239,47 @@ Public Class PurchaseJobTests
                    f.Close()
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub An_indent_is_mailed_to_its_supplier_through_the_mail_host()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Seed()
+                   Dim Srv As New DBService.DBService With {.Url = m_URL}
+                   For Each s In {"update acaddress set ad_mail = 'buyer@ps2.test' where ad_acid = (select ac_id from acmas where ac_cod = 'PS2SUP')",
+                                  "delete from brindentdet where bi_vno = 9401 and bi_brcod = 'HO'", "delete from brindent where bi_vno = 9401 and bi_brcod = 'HO'",
+                                  "insert into brindent (bi_vno, bi_brcod, bi_dt, bi_sucod, bi_flg) values (9401, 'HO', '2026-11-07', 'PS2SUP', 'N')",
+                                  "insert into brindentdet (bi_vno, bi_brcod, bi_sno, bi_pmcod, bi_qty, bi_rt) values (9401, 'HO', 1, 'PS2P1', 12, 8)"}
+                       Assert.True(Srv.fbUPDAquery(m_Constring, s, "", ""), s)
+                   Next
+                   Dim f = OpenFrom(Of Indent)(m.BranchIndentToolStripMenuItem)
+                   ' The indent is opened from the pending list.
+                   f.DgvPend.CurrentCell = f.DgvPend.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("VouNo").Value) = "9401").Cells("VouNo")
+                   Handler(f, "DgvPend_CellDoubleClick", f.DgvPend, Nothing)
+                   f.cmbList.SelectedIndex = 1
+                   f.TxtCode.Text = "PS2SUP"
+                   Validate(f, "TxtCode_Validating")
+                   ' The mail folder beside the program, where the indent is exported for mailing, and the
+                   ' account the program sends from (Module1's m_Gmailac), as an installation has them.
+                   IO.Directory.CreateDirectory(IO.Path.Combine(Application.StartupPath, "mail"))
+                   m_Gmailac = "store@ps2.test"
+                   Dim box = If(Environment.GetEnvironmentVariable("ALLANIA_MAILDIR"), "/tmp/allania-mail")
+                   Dim before = If(IO.Directory.Exists(box), IO.Directory.GetFiles(box, "*.eml").Length, 0)
+                   Dim t As New System.Windows.Forms.Timer With {.Interval = 200}
+                   AddHandler t.Tick, Sub()
+                                          Dim d = Ui.Open(Of Mail_Frm)()
+                                          If d Is Nothing OrElse Not d.Visible Then Exit Sub
+                                          t.Stop()
+                                          d.CmdSend.PerformClick()
+                                      End Sub
+                   t.Start()
+                   f.CmdSend.PerformClick()
+                   Ui.Until(Function() IO.Directory.GetFiles(box, "*.eml").Length > before, 30)
+                   Dim mail = IO.File.ReadAllText(IO.Directory.GetFiles(box, "*.eml").OrderBy(Function(x) IO.File.GetLastWriteTime(x)).Last())
+                   Assert.Contains("To: buyer@ps2.test", mail)
+                   Assert.Contains("Subject: INDENT", mail)
+                   Assert.Contains("Order9401.pdf", mail)
+                   f.Close()
+               End Sub)
+    End Sub
 End Class

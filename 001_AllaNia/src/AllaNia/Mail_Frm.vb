@@ -1,7 +1,7 @@
 Namespace allaNia
 ''' <summary>
 ''' Mails a document the program has exported (Indent's Send). Sendmail fills the window; Send
-''' passes it to Module1's MailSend, which sends through m_MailHost with the given account.
+''' passes it to Module1's MailSend, which sends through m_MailHost (the setting MailHost) with the given account.
 ''' </summary>
 Public Class Mail_Frm
     Private MailAc As String
@@ -27,6 +27,7 @@ Public Class Mail_Frm
         End If
         m_Gmailac = MailAc
         m_Gmailpwd = MailPwd
+        m_MailHost = My.Settings.MailHost
         MailSend(m_sFirm, Trim(TxtTo.Text), "", TxtSubject.Text, TxtBody.Text, LblAttach.Text, "")
         Me.Close()
     End Sub

@@ -100,6 +100,16 @@ Namespace My
                 Return CType(Me("EInvoiceHost"), String)
             End Get
         End Property
+
+        'The mail server Mail_Frm sends through (m_MailHost; here the stand-in in stubs/Mail, started
+        'with the web-service stand-in).
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),
+         Global.System.Configuration.DefaultSettingValueAttribute("127.0.0.1")>
+        Public ReadOnly Property MailHost() As String
+            Get
+                Return CType(Me("MailHost"), String)
+            End Get
+        End Property
     End Class
 
     <Global.Microsoft.VisualBasic.HideModuleNameAttribute()>
