@@ -853,5 +853,33 @@ Partial Public Class DBService
             "left join brmas t on t.br_cod = o.oh_tobrcod where o.oh_flg <> 'A' and (@br = '' or o.oh_tobrcod = @br) order by o.oh_ordt, o.oh_id", "br", Trim(Brcod))
     End Function
 #End Region
+#Region "GRN cancel"
+    ''' <summary>The branch's posted GRN DVn (not cancelled): its head with the supplier's name (su_nm).</summary>
+    Public Function fvGetGRNHEAD(ByVal sc As String, ByVal DVn As String, ByVal Brcod As String) As DataSet
+        Return GetDataSet(sc, "select h.rh_id, h.rh_grn, h.rh_brcod, h.rh_dt, h.rh_bdt, h.rh_rn, h.rh_sup, h.rh_amt, a.ac_nm as su_nm from rcthead h " &
+            "left join acmas a on a.ac_cod = h.rh_sup where h.rh_grn = @grn and h.rh_brcod = @br and h.rh_flg <> 'C'", "grn", Trim(DVn), "br", Trim(Brcod))
+    End Function
+
+    ''' <summary>
+    ''' Cancels the branch's GRN Grn (id Id): its stock batches give back what it brought in, its
+    ''' purchase voucher is removed from the ledger and it is marked cancelled (rh_flg 'C').
+    ''' Returns the message shown.
+    ''' </summary>
+    Public Function fiCancelGrn(ByVal sc As String, ByVal Grn As String, ByVal BrCode As String, ByVal Dt As String, ByVal Id As Double) As String
+        Using Cn As NpgsqlConnection = Connect(sc)
+            Using Tx As NpgsqlTransaction = Cn.BeginTransaction()
+                Dim Lvn As Object = Scalar(Cn, "select coalesce(rh_levn, 0) from rcthead where rh_id = @id and rh_grn = @grn and rh_brcod = @br and rh_flg <> 'C'",
+                    "id", CInt(Id), "grn", Trim(Grn), "br", Trim(BrCode))
+                If Lvn Is Nothing Then Return "Grn No. " & Trim(Grn) & " not found"
+                Run(Cn, "update stomas set st_qty = coalesce(st_qty, 0) - (d.rd_qty + d.rd_frq) * coalesce(nullif(d.rd_bun, 0), 1) from rctdet d " &
+                    "where d.rd_rhid = @id and stomas.st_id = d.rd_stid", "id", CInt(Id))
+                Run(Cn, "delete from ledger where le_vtyp = '04' and le_vn = @vn", "vn", CDbl(Lvn))
+                Run(Cn, "update rcthead set rh_flg = 'C' where rh_id = @id", "id", CInt(Id))
+                Tx.Commit()
+            End Using
+        End Using
+        Return "Grn No. " & Trim(Grn) & " Cancelled"
+    End Function
+#End Region
 End Class
 End Namespace

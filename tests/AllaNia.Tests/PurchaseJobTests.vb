@@ -282,4 +282,41 @@ Public Class PurchaseJobTests
                    f.Close()
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub A_cancelled_GRN_takes_its_stock_and_purchase_voucher_back()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Seed()
+                   Dim g = GrnOf(m, "PS2-" & (Date.Now.Ticks Mod 100000000), 4)
+                   Ui.AnswerYes = True
+                   Try
+                       g.BtnUpdate.PerformClick()
+                   Finally
+                       Ui.AnswerYes = False
+                   End Try
+                   Dim grn = g.LblGrn.Text
+                   g.Close()
+                   Dim lvn = Scalar("select rh_levn from rcthead where rh_grn = '" & grn & "' and rh_brcod = 'HO'")
+                   Dim f = OpenFrom(Of GRNCancel)(m.GrnCancel)
+                   f.txtBranch.Text = "HO"
+                   f.TxtGrn.Text = grn
+                   Validate(f, "TxtGrn_Validating")
+                   Assert.Equal("PS2 SUPPLIER", f.LblSupplier.Text)
+                   Ui.AnswerYes = True
+                   Try
+                       f.BtnCancelGrn.PerformClick()
+                   Finally
+                       Ui.AnswerYes = False
+                   End Try
+                   Assert.Equal("Grn No. " & grn & " Cancelled", Ui.LastMessage())
+                   Assert.Equal("0", Scalar("select st_qty from stomas where st_cod = 'PS2P1' and st_vn = '" & grn & "' and st_brcod = 'HO'"))
+                   Assert.Equal("0", Scalar("select count(*) from ledger where le_vtyp = '04' and le_vn = " & lvn))
+                   ' A cancelled GRN is no longer found.
+                   f.TxtGrn.Text = grn
+                   Assert.True(Validate(f, "TxtGrn_Validating"))
+                   Assert.Equal("Invalid Grn No.", Ui.LastMessage())
+                   f.Close()
+               End Sub)
+    End Sub
 End Class

@@ -648,5 +648,11 @@ Partial Public Class Mainform
         bc.Show()
     End Sub
 
+    Private Sub GrnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GrnCancel.Click
+        Dim GRC As New GRNCancel
+        GRC.MdiParent = Me
+        GRC.Show()
+    End Sub
+
 End Class
 End Namespace

@@ -315,13 +315,6 @@ Partial Public Class Mainform
         p.Show()
     End Sub
 
-    ' from Mainform.5.vb: GRNCancel
-    Private Sub GrnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GrnCancel.Click
-        Dim GRC As New GRNCancel
-        GRC.MdiParent = Me
-        GRC.Show()
-    End Sub
-
     ' from Mainform.5.vb: ImportPuReg
     Private Sub PurchaseRegisterImportToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PurchaseRegisterImportToolStripMenuItem.Click
         Dim p As New ImportPuReg
