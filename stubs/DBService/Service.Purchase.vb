@@ -881,5 +881,106 @@ Partial Public Class DBService
         Return "Grn No. " & Trim(Grn) & " Cancelled"
     End Function
 #End Region
+#Region "Physical stock entry (PDT conversion)"
+    ''' <summary>The branch's next stock entry number.</summary>
+    Public Function fDGetStockEntryVou(ByVal sc As String, ByVal Brcod As String, ByVal Wsname As String, ByVal WsPwd As String) As Double
+        Using Cn As NpgsqlConnection = Connect(sc)
+            Return CDbl(Scalar(Cn, "select coalesce(max(sh_vn), 0) + 1 from stkentry where sh_brcod = @br", "br", Trim(Brcod)))
+        End Using
+    End Function
+
+    ''' <summary>
+    ''' Saves a stock entry (Ts: ClassStockEntry; Tdet: the products counted, SD_PC and SD_QTY;
+    ''' Unxml: the codes that matched no product, SU_CODE and SU_QTY) under its number, replacing what
+    ''' it held; a posted entry is kept as it is. Returns the number, 0 when nothing was written.
+    ''' </summary>
+    Public Function fbAddStockEntry(ByVal Ts As String, ByVal sc As String, ByVal Usr As String, ByVal Tdet As String, ByVal Unxml As String) As Double
+        Dim X As New XmlData(Ts)
+        Dim Vn As Integer = X.Int("Trhvn")
+        Dim Br As String = X.Text("Trhbc")
+        Using Cn As NpgsqlConnection = Connect(sc)
+            Using Tx As NpgsqlTransaction = Cn.BeginTransaction()
+                If Vn <= 0 Then Vn = CInt(Scalar(Cn, "select coalesce(max(sh_vn), 0) + 1 from stkentry where sh_brcod = @br", "br", Br))
+                Dim Flg As Object = Scalar(Cn, "select sh_uflg from stkentry where sh_vn = @vn and sh_brcod = @br", "vn", Vn, "br", Br)
+                If Flg IsNot Nothing AndAlso CStr(Flg) = "Y" Then Return 0
+                Run(Cn, "delete from stkentrydet where sd_vn = @vn and sd_brcod = @br", "vn", Vn, "br", Br)
+                Run(Cn, "delete from stkentryun where su_vn = @vn and su_brcod = @br", "vn", Vn, "br", Br)
+                Run(Cn, "delete from stkentry where sh_vn = @vn and sh_brcod = @br", "vn", Vn, "br", Br)
+                Run(Cn, "insert into stkentry (sh_vn, sh_brcod, sh_dt, sh_uflg, sh_usr) values (@vn, @br, @dt, '', @usr)",
+                    "vn", Vn, "br", Br, "dt", PurDate(X.Text("Trhbilldt")), "usr", Usr)
+                Dim Sno As Integer = 0
+                For Each R As XmlData In TableRows(Tdet)
+                    If R.Text("SD_PC") = "" Then Continue For
+                    Sno += 1
+                    Run(Cn, "insert into stkentrydet (sd_vn, sd_brcod, sd_sno, sd_pc, sd_pmid, sd_qty) select @vn, @br, @sno, pm_cod, pm_id, @qty from promas where pm_cod = @pc",
+                        "vn", Vn, "br", Br, "sno", Sno, "qty", R.Num("SD_QTY"), "pc", R.Text("SD_PC"))
+                Next
+                For Each R As XmlData In TableRows(Unxml)
+                    If R.Text("SU_CODE") = "" Then Continue For
+                    Run(Cn, "insert into stkentryun (su_vn, su_brcod, su_code, su_qty) values (@vn, @br, @code, @qty)", "vn", Vn, "br", Br, "code", R.Text("SU_CODE"), "qty", R.Num("SU_QTY"))
+                Next
+                Tx.Commit()
+            End Using
+        End Using
+        Return Vn
+    End Function
+
+    ''' <summary>The branch's stock entry DVn: its head (sh_), in RsDet the products counted and in Udet the codes that matched none.</summary>
+    Public Function fvGetStockentry(ByVal sc As String, ByVal DVn As Double, ByVal BRCOD As String, ByRef RsDet As DataSet, ByRef Udet As DataSet, ByVal Wsname As String, ByVal WsPwd As String) As DataSet
+        Using Cn As NpgsqlConnection = Connect(sc)
+            Dim P() As Object = {"vn", CInt(DVn), "br", Trim(BRCOD)}
+            RsDet = Fill(Cn, "select d.sd_sno::text as ""SD_SNO"", d.sd_pc as ""SD_PC"", p.pm_nm as ""PM_NM"", d.sd_qty::text as ""SD_QTY"" from stkentrydet d " &
+                "left join promas p on p.pm_cod = d.sd_pc where d.sd_vn = @vn and d.sd_brcod = @br order by d.sd_sno", "", P)
+            Udet = Fill(Cn, "select su_code as ""SU_CODE"", su_qty::text as ""SU_QTY"" from stkentryun where su_vn = @vn and su_brcod = @br order by su_id", "", P)
+            Return Fill(Cn, "select sh_vn, sh_brcod, sh_dt, sh_uflg from stkentry where sh_vn = @vn and sh_brcod = @br", "", P)
+        End Using
+    End Function
+
+    ''' <summary>The branch's book stock of each product of stock entry Vn (loose units) and the cost it is valued at (its latest batch's net rate, else PM_PRT).</summary>
+    Private Const StockBook As String = "select d.sd_id, d.sd_pc, d.sd_qty, coalesce((select sum(s.st_qty) from stomas s where s.st_cod = d.sd_pc and s.st_brcod = d.sd_brcod), 0) as b, " &
+        "coalesce((select s.st_nrt from stomas s where s.st_cod = d.sd_pc and s.st_brcod = d.sd_brcod order by s.st_id desc limit 1), p.pm_prt, 0) as r " &
+        "from stkentrydet d left join promas p on p.pm_cod = d.sd_pc where d.sd_vn = @vn and d.sd_brcod = @br"
+
+    ''' <summary>The stock entry Vn's count against the book stock before it is posted, in Difflist's columns.</summary>
+    Public Function GetDiffListPre(ByVal C As String, ByVal Vn As Double, ByVal Brcod As String) As DataSet
+        Return GetDataSet(C, "select x.sd_pc as ""Code"", p.pm_nm as ""Product"", x.b as ""BookStockQty"", x.b * x.r as ""BookStockValue"", x.sd_qty as ""PhyStockQty"", " &
+            "x.sd_qty * x.r as ""PhyStockValue"", greatest(x.b - x.sd_qty, 0) as ""ShortQty"", greatest(x.b - x.sd_qty, 0) * x.r as ""ShortValue"", " &
+            "greatest(x.sd_qty - x.b, 0) as ""ExcessQty"", greatest(x.sd_qty - x.b, 0) * x.r as ""ExcessValue"" from (" & StockBook & ") x " &
+            "left join promas p on p.pm_cod = x.sd_pc order by p.pm_nm", "vn", CInt(Vn), "br", Trim(Brcod))
+    End Function
+
+    ''' <summary>
+    ''' Posts the saved stock entry (Ts: ClassStockEntry, Trhvn and Trhbc): each product's stock in the
+    ''' branch is set to its count, the difference going to its latest batch (a new batch when it has
+    ''' none); the book stock and cost found are kept on the line for the difference list. Returns
+    ''' the message shown.
+    ''' </summary>
+    Public Function fsUpdateStockentry(ByVal Ts As String, ByVal sc As String, ByVal Usr As String, ByVal Decpos As Integer, ByVal Dt As String) As String
+        Dim X As New XmlData(Ts)
+        Dim Vn As Integer = X.Int("Trhvn")
+        Dim Br As String = X.Text("Trhbc")
+        Using Cn As NpgsqlConnection = Connect(sc)
+            Using Tx As NpgsqlTransaction = Cn.BeginTransaction()
+                Dim Flg As Object = Scalar(Cn, "select sh_uflg from stkentry where sh_vn = @vn and sh_brcod = @br", "vn", Vn, "br", Br)
+                If Flg Is Nothing Then Return "Stock entry " & Vn & " not saved"
+                If CStr(Flg) = "Y" Then Return "Stock entry " & Vn & " already updated"
+                For Each L As DataRow In Fill(Cn, StockBook, "", New Object() {"vn", Vn, "br", Br}).Tables(0).Rows
+                    Dim Diff As Double = CDbl(L("sd_qty")) - CDbl(L("b"))
+                    Run(Cn, "update stkentrydet set sd_bqty = @b, sd_rate = @r where sd_id = @id", "b", CDbl(L("b")), "r", CDbl(L("r")), "id", L("sd_id"))
+                    If Diff = 0 Then Continue For
+                    If Run(Cn, "update stomas set st_qty = coalesce(st_qty, 0) + @q where st_id = (select st_id from stomas where st_cod = @pc and st_brcod = @br order by st_id desc limit 1)",
+                            "q", Diff, "pc", L("sd_pc"), "br", Br) = 0 Then
+                        Run(Cn, "insert into stomas (st_cod, st_pmid, st_brcod, st_brid, st_qty, st_un, st_prt, st_nrt, st_srt, st_mrp, st_dt, st_vn, st_tc) " &
+                            "select pm_cod, pm_id, @br, (select br_id from brmas where br_cod = @br), @q, pm_un, pm_prt, pm_prt, pm_srt, pm_mrp, @dt, @vn, 'SE' from promas where pm_cod = @pc",
+                            "br", Br, "q", Diff, "dt", StmDate(Dt), "vn", CStr(Vn), "pc", L("sd_pc"))
+                    End If
+                Next
+                Run(Cn, "update stkentry set sh_uflg = 'Y', sh_usr = @usr where sh_vn = @vn and sh_brcod = @br", "usr", Usr, "vn", Vn, "br", Br)
+                Tx.Commit()
+            End Using
+        End Using
+        Return "Stock Updated"
+    End Function
+#End Region
 End Class
 End Namespace

@@ -319,4 +319,42 @@ Public Class PurchaseJobTests
                    f.Close()
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub A_PDT_count_sets_the_branchs_stock_and_keeps_the_codes_not_found()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Dim Srv As New DBService.DBService With {.Url = m_URL}
+                   For Each s In {"insert into promas (pm_cod, pm_nm, pm_un, pm_prt) select 'PS2P4', 'PS2 BRUSH', 1, 4 where not exists (select 1 from promas where pm_cod = 'PS2P4')",
+                                  "delete from stomas where st_cod = 'PS2P4'",
+                                  "insert into stomas (st_cod, st_pmid, st_brcod, st_qty, st_nrt) select 'PS2P4', pm_id, 'HO', 10, 4 from promas where pm_cod = 'PS2P4'"}
+                       Assert.True(Srv.fbUPDAquery(m_Constring, s, "", ""), s)
+                   Next
+                   Dim f = OpenFrom(Of StockEntry)(m.PDTConversionToolStripMenuItem)
+                   Dim vn = f.txtVouNo.Text
+                   Dim t As New System.Windows.Forms.Timer With {.Interval = 200}
+                   AddHandler t.Tick, Sub()
+                                          Dim d = Ui.Open(Of DataLoader)()
+                                          If d Is Nothing OrElse Not d.Visible Then Exit Sub
+                                          t.Stop()
+                                          Clipboard.SetText("PS2P4" & vbTab & "5" & vbCrLf & "PS2-NOSUCH" & vbTab & "2" & vbCrLf & "PS2P4" & vbTab & "1" & vbCrLf)
+                                          d.BtnPaste.PerformClick()
+                                          d.BtnOk.PerformClick()
+                                      End Sub
+                   t.Start()
+                   f.BtnLoad.PerformClick()
+                   Assert.Equal(1, f.DgvUn.Rows.Count)
+                   Ui.AnswerYes = True
+                   Try
+                       f.BtnUpdate.PerformClick()
+                   Finally
+                       Ui.AnswerYes = False
+                   End Try
+                   Assert.Equal("Stock Updated", Ui.LastMessage())
+                   Assert.Equal("6", Scalar("select sum(st_qty) from stomas where st_cod = 'PS2P4' and st_brcod = 'HO'"))
+                   Assert.Equal("10", Scalar("select sd_bqty from stkentrydet where sd_vn = " & vn & " and sd_brcod = 'HO' and sd_pc = 'PS2P4'"))
+                   Assert.Equal("PS2-NOSUCH", Scalar("select su_code from stkentryun where su_vn = " & vn & " and su_brcod = 'HO'"))
+                   f.Close()
+               End Sub)
+    End Sub
 End Class

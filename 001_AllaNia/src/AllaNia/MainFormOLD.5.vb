@@ -375,5 +375,15 @@ Partial Public Class MainFormOLD
         new_barcode_print.Show()
     End Sub
 
+    ''' <summary>
+    ''' The PDT conversion entry opens StockEntry. The form name does not follow the menu name, so
+    ''' search by the Handles clause when tracing it.
+    ''' </summary>
+    Private Sub PDT_Conversion_Click(sender As Object, e As EventArgs) Handles PDT_Conversion.Click
+        Dim n As New StockEntry()
+        n.MdiParent = Me
+        n.Show()
+    End Sub
+
 End Class
 End Namespace

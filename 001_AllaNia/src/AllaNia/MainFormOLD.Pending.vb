@@ -246,17 +246,6 @@ Partial Public Class MainFormOLD
         n.Show()
     End Sub
 
-    ' from MainFormOLD.5.vb: StockEntry
-    ''' <summary>
-    ''' The PDT conversion entry opens StockEntry. The form name does not follow the menu name, so
-    ''' search by the Handles clause when tracing it.
-    ''' </summary>
-    Private Sub PDT_Conversion_Click(sender As Object, e As EventArgs) Handles PDT_Conversion.Click
-        Dim n As New StockEntry()
-        n.MdiParent = Me
-        n.Show()
-    End Sub
-
     ' from MainFormOLD.5.vb: Minus
     Private Sub Minus_Adjustment_Click(sender As Object, e As EventArgs) Handles Minus_Adjustment.Click
         Dim n As New Minus()

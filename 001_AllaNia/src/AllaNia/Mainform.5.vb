@@ -654,5 +654,11 @@ Partial Public Class Mainform
         GRC.Show()
     End Sub
 
+    Private Sub PDTConversionToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PDTConversionToolStripMenuItem.Click
+        Dim frm As New StockEntry
+        frm.MdiParent = Me
+        frm.Show()
+    End Sub
+
 End Class
 End Namespace

@@ -251,13 +251,6 @@ Partial Public Class Mainform
         form.Show()
     End Sub
 
-    ' from Mainform.5.vb: StockEntry
-    Private Sub PDTConversionToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PDTConversionToolStripMenuItem.Click
-        Dim frm As New StockEntry
-        frm.MdiParent = Me
-        frm.Show()
-    End Sub
-
     ' from Mainform.5.vb: PackChange
     Private Sub PackChangeToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PackChangeToolStripMenuItem.Click
         Dim P As New PackChange
