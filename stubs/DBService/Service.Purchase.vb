@@ -982,5 +982,32 @@ Partial Public Class DBService
         Return "Stock Updated"
     End Function
 #End Region
+#Region "Pack change"
+    ''' <summary>
+    ''' Gives product pmcod the pack newpack (PM_UN). With chkstock its stock in branch Brcod (ST_QTY,
+    ''' loose units) keeps the number of packs it held; with chkrate its rates a pack (the product's
+    ''' and its batches' in the branch) keep their rate a unit. Returns the new pack, 0 when the
+    ''' product is not found.
+    ''' </summary>
+    Public Function fDUpdpackchange(ByVal Brcod As String, ByVal s As String, ByVal sUser As String, ByVal pmcod As String, ByVal newpack As Double, ByVal chkstock As Integer, ByVal chkrate As Integer) As Double
+        If newpack <= 0 Then Return 0
+        Using Cn As NpgsqlConnection = Connect(s)
+            Using Tx As NpgsqlTransaction = Cn.BeginTransaction()
+                Dim Old As Object = Scalar(Cn, "select coalesce(nullif(pm_un, 0), 1) from promas where pm_cod = @pc", "pc", Trim(pmcod))
+                If Old Is Nothing Then Return 0
+                Dim Ratio As Double = newpack / CDbl(Old)
+                Run(Cn, "update promas set pm_un = @un where pm_cod = @pc", "un", newpack, "pc", Trim(pmcod))
+                If chkstock <> 0 Then Run(Cn, "update stomas set st_qty = coalesce(st_qty, 0) * @k where st_cod = @pc and st_brcod = @br", "k", Ratio, "pc", Trim(pmcod), "br", Trim(Brcod))
+                If chkrate <> 0 Then
+                    Run(Cn, "update promas set pm_prt = pm_prt * @k, pm_nrt = pm_nrt * @k, pm_srt = pm_srt * @k, pm_mrp = pm_mrp * @k where pm_cod = @pc", "k", Ratio, "pc", Trim(pmcod))
+                    Run(Cn, "update stomas set st_prt = st_prt * @k, st_srt = st_srt * @k, st_mrp = st_mrp * @k where st_cod = @pc and st_brcod = @br", "k", Ratio, "pc", Trim(pmcod), "br", Trim(Brcod))
+                End If
+                Run(Cn, "update stomas set st_un = @un where st_cod = @pc and st_brcod = @br", "un", newpack, "pc", Trim(pmcod), "br", Trim(Brcod))
+                Tx.Commit()
+            End Using
+        End Using
+        Return newpack
+    End Function
+#End Region
 End Class
 End Namespace

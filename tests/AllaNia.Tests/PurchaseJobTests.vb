@@ -357,4 +357,35 @@ Public Class PurchaseJobTests
                    f.Close()
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub A_pack_change_gives_the_product_its_new_pack_and_rates()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Dim Srv As New DBService.DBService With {.Url = m_URL}
+                   For Each s In {"delete from stomas where st_cod = 'PS2P5'", "delete from promas where pm_cod = 'PS2P5'",
+                                  "insert into promas (pm_cod, pm_nm, pm_un, pm_prt, pm_srt) values ('PS2P5', 'PS2 SOAP BAR', 1, 5, 6)",
+                                  "insert into stomas (st_cod, st_pmid, st_brcod, st_qty, st_prt, st_un) select 'PS2P5', pm_id, 'HO', 24, 5, 1 from promas where pm_cod = 'PS2P5'"}
+                       Assert.True(Srv.fbUPDAquery(m_Constring, s, "", ""), s)
+                   Next
+                   Dim f = OpenFrom(Of PackChange)(m.PackChangeToolStripMenuItem)
+                   f.txtBranch.Text = "HO"
+                   f.TxtPc.Text = "PS2P5"
+                   Validate(f, "TxtPc_Validating")
+                   Assert.Equal("PS2 SOAP BAR", f.LblProduct.Text)
+                   f.TxtNewPack.Text = "12"
+                   f.ChkRate.Checked = True
+                   Ui.AnswerYes = True
+                   Try
+                       f.BtnUpdate.PerformClick()
+                   Finally
+                       Ui.AnswerYes = False
+                   End Try
+                   Assert.Equal("12", f.LblPack.Text)
+                   Assert.Equal("60", Scalar("select pm_prt from promas where pm_cod = 'PS2P5'"))
+                   Assert.Equal("60", Scalar("select st_prt from stomas where st_cod = 'PS2P5'"))
+                   Assert.Equal("24", Scalar("select st_qty from stomas where st_cod = 'PS2P5'"))
+                   f.Close()
+               End Sub)
+    End Sub
 End Class

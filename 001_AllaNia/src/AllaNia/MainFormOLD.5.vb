@@ -385,5 +385,11 @@ Partial Public Class MainFormOLD
         n.Show()
     End Sub
 
+    Private Sub Pack_Change_Click(sender As Object, e As EventArgs) Handles Pack_Change.Click
+        Dim Newpackchangefrm As New PackChange
+        Newpackchangefrm.MdiParent = Me
+        Newpackchangefrm.Show()
+    End Sub
+
 End Class
 End Namespace

@@ -169,13 +169,6 @@ Partial Public Class MainFormOLD
         Nwadhoc.Show()
     End Sub
 
-    ' from MainFormOLD.5.vb: PackChange
-    Private Sub Pack_Change_Click(sender As Object, e As EventArgs) Handles Pack_Change.Click
-        Dim Newpackchangefrm As New PackChange
-        Newpackchangefrm.MdiParent = Me
-        Newpackchangefrm.Show()
-    End Sub
-
     ' from MainFormOLD.5.vb: TfrRegisterNew
     Private Sub Transfer_Register_Click(sender As Object, e As EventArgs) Handles Transfer_Register.Click
         Dim Newtranregfrm As New TfrRegisterNew

@@ -660,5 +660,11 @@ Partial Public Class Mainform
         frm.Show()
     End Sub
 
+    Private Sub PackChangeToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PackChangeToolStripMenuItem.Click
+        Dim P As New PackChange
+        P.MdiParent = Me
+        P.Show()
+    End Sub
+
 End Class
 End Namespace

@@ -251,13 +251,6 @@ Partial Public Class Mainform
         form.Show()
     End Sub
 
-    ' from Mainform.5.vb: PackChange
-    Private Sub PackChangeToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PackChangeToolStripMenuItem.Click
-        Dim P As New PackChange
-        P.MdiParent = Me
-        P.Show()
-    End Sub
-
     ' from Mainform.5.vb: Minus
     Private Sub MinusAdjustmentToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MinusAdjustmentToolStripMenuItem.Click
         Dim m As New Minus

@@ -1,0 +1,82 @@
+Namespace allaNia
+''' <summary>
+''' Inventory's Pack Change: gives a product a new pack (units in a pack) in the branch; its stock in
+''' packs and its rates a pack can be carried over to the new pack.
+''' </summary>
+Public Class PackChange
+    Private ProData As New ClassProduct
+    Private ProDataFn As New ClassProductFn
+    Private Brdata As New ClassBrmas
+    Private BrdataFn As New ClassBrmasFn
+    Private Srv As New DBService.DBService
+
+    Private Sub PackChange_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Srv.Url = m_URL
+        txtBranch.Text = m_DefaultBranch
+        If Len(Trim(m_BranchCode)) <> 0 Then
+            txtBranch.Text = m_BranchCode
+            txtBranch.ReadOnly = True
+        End If
+        BrdataFn.GetBrmas(Trim(txtBranch.Text), Brdata, Srv)
+        LblBranch.Text = Brdata.Brnm
+    End Sub
+
+    Private Sub txtBranch_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtBranch.KeyDown
+        If e.KeyCode = Keys.F3 Then m_SrchBranch(txtBranch, "")
+    End Sub
+
+    Private Sub txtBranch_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtBranch.Validating
+        If BtnClose.Focused = True Then Exit Sub
+        BrdataFn.GetBrmas(Trim(txtBranch.Text), Brdata, Srv)
+        If Brdata.BrExists = False Then
+            MsgBox("Invalid Branch")
+            e.Cancel = True
+            Exit Sub
+        End If
+        LblBranch.Text = Brdata.Brnm
+    End Sub
+
+    Private Sub TxtPc_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TxtPc.KeyDown
+        If e.KeyCode = Keys.F3 Then m_srchpromas(TxtPc, "")
+    End Sub
+
+    Private Sub TxtPc_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtPc.Validating
+        If BtnClose.Focused = True Or Len(Trim(TxtPc.Text)) = 0 Then Exit Sub
+        ProDataFn.GetProMas(Trim(TxtPc.Text), ProData)
+        If Not ProData.CPM_EXIST Then
+            MsgBox("Invalid Product")
+            e.Cancel = True
+            Exit Sub
+        End If
+        LblProduct.Text = ProData.CPM_NM
+        LblPack.Text = ProData.CPM_UN
+    End Sub
+
+    Private Sub BtnUpdate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnUpdate.Click
+        If Not ProData.CPM_EXIST Or Len(Trim(TxtPc.Text)) = 0 Then
+            MsgBox("Enter the Product")
+            TxtPc.Focus()
+            Exit Sub
+        End If
+        If Val(TxtNewPack.Text) <= 0 Then
+            MsgBox("Enter the New Pack")
+            TxtNewPack.Focus()
+            Exit Sub
+        End If
+        If MsgBox("Change the pack of " & ProData.CPM_NM & " to " & Val(TxtNewPack.Text), vbYesNo Or vbQuestion Or vbDefaultButton2) = vbYes Then
+            ProDataFn.UpdatePack(Trim(txtBranch.Text), m_Constring, m_LogedinUser, ProData.CPM_COD, Val(TxtNewPack.Text), IIf(ChkStock.Checked, 1, 0), IIf(ChkRate.Checked, 1, 0))
+            ProDataFn.GetProMas(ProData.CPM_COD, ProData)
+            LblPack.Text = ProData.CPM_UN
+            TxtNewPack.Text = ""
+        End If
+    End Sub
+
+    Private Sub BtnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnClose.Click
+        Me.Close()
+    End Sub
+
+    Private Sub PackChange_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+        If e.KeyCode = Keys.Escape Then Me.Close()
+    End Sub
+End Class
+End Namespace
