@@ -1009,5 +1009,43 @@ Partial Public Class DBService
         Return newpack
     End Function
 #End Region
+#Region "Minus adjustment"
+    ''' <summary>The branch's stock batches below zero: Code, Product, Stid, Qty (the batch's) and Stock (the product's in the branch).</summary>
+    Public Function fvGetMINUS(ByVal sCons As String, ByVal BRCOD As String) As DataSet
+        Return GetDataSet(sCons, "select s.st_cod as ""Code"", p.pm_nm as ""Product"", s.st_id as ""Stid"", s.st_qty as ""Qty"", " &
+            "(select sum(t.st_qty) from stomas t where t.st_cod = s.st_cod and t.st_brcod = s.st_brcod) as ""Stock"" from stomas s " &
+            "left join promas p on p.pm_cod = s.st_cod where s.st_brcod = @br and s.st_qty < 0 order by p.pm_nm, s.st_id", "br", Trim(BRCOD))
+    End Function
+
+    ''' <summary>
+    ''' Takes each batch of XS (rows with Stid) that is below zero back towards zero out of the
+    ''' product's other batches in branch Brcod that have stock, the oldest first; the product's stock
+    ''' in the branch stays as it was. Returns the message shown.
+    ''' </summary>
+    Public Function Updminus(ByVal Brcod As String, ByVal ss As String, ByVal sUser As String, ByVal XS As String, ByVal DT As Date) As String
+        Dim N As Integer = 0
+        Using Cn As NpgsqlConnection = Connect(ss)
+            Using Tx As NpgsqlTransaction = Cn.BeginTransaction()
+                For Each R As XmlData In TableRows(XS)
+                    Dim Neg As DataTable = Fill(Cn, "select st_id, st_cod, st_qty from stomas where st_id = @id and st_brcod = @br and st_qty < 0", "",
+                        New Object() {"id", R.Int("Stid"), "br", Trim(Brcod)}).Tables(0)
+                    If Neg.Rows.Count = 0 Then Continue For
+                    Dim Need As Double = -CDbl(Neg.Rows(0)("st_qty"))
+                    For Each P As DataRow In Fill(Cn, "select st_id, st_qty from stomas where st_cod = @pc and st_brcod = @br and st_qty > 0 order by st_id", "",
+                            New Object() {"pc", Neg.Rows(0)("st_cod"), "br", Trim(Brcod)}).Tables(0).Rows
+                        If Need <= 0 Then Exit For
+                        Dim Take As Double = Math.Min(Need, CDbl(P("st_qty")))
+                        Run(Cn, "update stomas set st_qty = st_qty - @q where st_id = @id", "q", Take, "id", P("st_id"))
+                        Run(Cn, "update stomas set st_qty = st_qty + @q where st_id = @id", "q", Take, "id", Neg.Rows(0)("st_id"))
+                        Need -= Take
+                    Next
+                    N += 1
+                Next
+                Tx.Commit()
+            End Using
+        End Using
+        Return N & " Batches Adjusted"
+    End Function
+#End Region
 End Class
 End Namespace

@@ -391,5 +391,11 @@ Partial Public Class MainFormOLD
         Newpackchangefrm.Show()
     End Sub
 
+    Private Sub Minus_Adjustment_Click(sender As Object, e As EventArgs) Handles Minus_Adjustment.Click
+        Dim n As New Minus()
+        n.MdiParent = Me
+        n.Show()
+    End Sub
+
 End Class
 End Namespace

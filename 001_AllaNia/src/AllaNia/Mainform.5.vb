@@ -666,5 +666,11 @@ Partial Public Class Mainform
         P.Show()
     End Sub
 
+    Private Sub MinusAdjustmentToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MinusAdjustmentToolStripMenuItem.Click
+        Dim m As New Minus
+        m.MdiParent = Me
+        m.Show()
+    End Sub
+
 End Class
 End Namespace

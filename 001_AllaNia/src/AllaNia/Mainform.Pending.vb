@@ -251,13 +251,6 @@ Partial Public Class Mainform
         form.Show()
     End Sub
 
-    ' from Mainform.5.vb: Minus
-    Private Sub MinusAdjustmentToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MinusAdjustmentToolStripMenuItem.Click
-        Dim m As New Minus
-        m.MdiParent = Me
-        m.Show()
-    End Sub
-
     ' from Mainform.5.vb: QuotDetReg
     Private Sub QtnDetReg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles QtnDetReg.Click
         Dim q As New QuotDetReg
