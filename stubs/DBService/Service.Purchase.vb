@@ -1047,5 +1047,31 @@ Partial Public Class DBService
         Return N & " Batches Adjusted"
     End Function
 #End Region
+#Region "Invoice verification"
+    ''' <summary>
+    ''' The branch's GRNs (not cancelled) dated Dtf to Dtt (yyyy/MM/dd): Opt 0 those whose bill is not
+    ''' verified, 1 those verified, else all; with the supplier's bill and amount.
+    ''' </summary>
+    Public Function fvGetTracking(ByVal Scon As String, ByVal Dtf As String, ByVal Dtt As String, ByVal Opt As Integer, ByVal BRCOD As String, ByVal wusr As String, ByVal Wpwd As String) As DataSet
+        Return GetDataSet(StockCon(Scon), "select h.rh_grn as ""GrnNo"", h.rh_dt as ""Date"", a.ac_nm as ""Supplier"", h.rh_rn as ""BillNo"", h.rh_bdt as ""BillDate"", " &
+            "h.rh_amt as ""Amount"", case when h.rh_verify = 1 then 'Y' else '' end as ""Verified"", h.rh_id as ""Id"" from rcthead h left join acmas a on a.ac_cod = h.rh_sup " &
+            "where h.rh_brcod = @br and h.rh_flg <> 'C' and h.rh_dt::date between @f and @t and (@opt not in (0, 1) or coalesce(h.rh_verify, 0) = @opt) order by h.rh_dt, h.rh_id",
+            "br", Trim(BRCOD), "f", StmDate(Dtf).Date, "t", StmDate(Dtt).Date, "opt", Opt)
+    End Function
+
+    ''' <summary>Marks the GRNs of XS (rows with their Id) verified by Usr; returns the message shown.</summary>
+    Public Function fsUpdateVERIFY(ByVal sCons As String, ByVal XS As String, ByVal Usr As String, ByVal wusr As String, ByVal wpwd As String) As String
+        Dim N As Integer = 0
+        Using Cn As NpgsqlConnection = Connect(sCons)
+            Using Tx As NpgsqlTransaction = Cn.BeginTransaction()
+                For Each R As XmlData In TableRows(XS)
+                    N += Run(Cn, "update rcthead set rh_verify = 1, rh_vusr = @usr, rh_vdt = now() where rh_id = @id and rh_flg <> 'C'", "usr", Usr, "id", R.Int("Id"))
+                Next
+                Tx.Commit()
+            End Using
+        End Using
+        Return N & " Bills Verified"
+    End Function
+#End Region
 End Class
 End Namespace

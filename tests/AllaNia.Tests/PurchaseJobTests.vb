@@ -417,4 +417,35 @@ Public Class PurchaseJobTests
                    f.Close()
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub A_verified_bill_leaves_the_pending_invoices()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Seed()
+                   Dim Srv As New DBService.DBService With {.Url = m_URL}
+                   For Each s In {"delete from rcthead where rh_grn = 'PS2-9501'",
+                                  "insert into rcthead (rh_grn, rh_brcod, rh_dt, rh_bdt, rh_rn, rh_sup, rh_amt) values ('PS2-9501', 'HO', '2026-11-08', '2026-11-07', 'PS2-TRK', 'PS2SUP', 100)"}
+                       Assert.True(Srv.fbUPDAquery(m_Constring, s, "", ""), s)
+                   Next
+                   Dim f = OpenFrom(Of Tracking)(m.PurchaseApprovalToolStripMenuItem)
+                   f.txtBranch.Text = "HO"
+                   f.DtpFr.Value = New Date(2026, 11, 8)
+                   f.DtPto.Value = New Date(2026, 11, 8)
+                   f.CmbOpt.SelectedIndex = 0
+                   f.BtnOk.PerformClick()
+                   Dim row = f.DgvGrn.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells("BillNo").Value) = "PS2-TRK")
+                   Assert.Equal("PS2 SUPPLIER", CStr(row.Cells("Supplier").Value))
+                   row.Cells("Sel").Value = True
+                   Ui.AnswerYes = True
+                   Try
+                       f.BtnVerify.PerformClick()
+                   Finally
+                       Ui.AnswerYes = False
+                   End Try
+                   Assert.Equal("1", Scalar("select rh_verify from rcthead where rh_grn = 'PS2-9501'"))
+                   Assert.DoesNotContain(f.DgvGrn.Rows.Cast(Of DataGridViewRow)(), Function(r) CStr(r.Cells("BillNo").Value) = "PS2-TRK")
+                   f.Close()
+               End Sub)
+    End Sub
 End Class

@@ -672,5 +672,11 @@ Partial Public Class Mainform
         m.Show()
     End Sub
 
+    Private Sub PurchaseApprovalToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PurchaseApprovalToolStripMenuItem.Click
+        Dim frm As New Tracking
+        frm.MdiParent = Me
+        frm.Show()
+    End Sub
+
 End Class
 End Namespace

@@ -266,13 +266,6 @@ Partial Public Class Mainform
         X1.Show()
     End Sub
 
-    ' from Mainform.5.vb: Tracking
-    Private Sub PurchaseApprovalToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PurchaseApprovalToolStripMenuItem.Click
-        Dim frm As New Tracking
-        frm.MdiParent = Me
-        frm.Show()
-    End Sub
-
     ' from Mainform.5.vb: UnUpdReg
     Private Sub PendingTransferToUpdateToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PendingTransferToUpdateToolStripMenuItem.Click
         Dim f As New UnUpdReg
