@@ -1073,5 +1073,13 @@ Partial Public Class DBService
         Return N & " Bills Verified"
     End Function
 #End Region
+#Region "Branch and firm stock"
+    ''' <summary>One product's stock in each branch of the catalog's year (sC: the inventory catalog): BranchCode, Branch, Product, UOM and Stock in packs.</summary>
+    Public Function fvGetVIEWBRSTOCK(ByVal sC As String, ByVal Code As String, ByVal Usr As String, ByVal Pwd As String) As DataSet
+        Return GetDataSet(StockCon(sC), "select s.st_brcod as ""BranchCode"", min(b.br_nm) as ""Branch"", min(p.pm_nm) as ""Product"", min(p.pm_uom) as ""UOM"", " &
+            "sum(coalesce(s.st_qty, 0)) / min(coalesce(nullif(p.pm_un, 0), 1)) as ""Stock"" from stomas s join promas p on p.pm_cod = s.st_cod " &
+            "left join brmas b on b.br_cod = s.st_brcod where s.st_cod = @code group by s.st_brcod order by s.st_brcod", "code", Trim(Code))
+    End Function
+#End Region
 End Class
 End Namespace

@@ -448,4 +448,26 @@ Public Class PurchaseJobTests
                    f.Close()
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub Firmwise_stock_shows_the_products_stock_in_each_branch_of_the_firm()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Dim Srv As New DBService.DBService With {.Url = m_URL}
+                   For Each s In {"delete from stomas where st_cod = 'PS2P7'", "insert into promas (pm_cod, pm_nm, pm_un) select 'PS2P7', 'PS2 MUG', 1 where not exists (select 1 from promas where pm_cod = 'PS2P7')",
+                                  "insert into stomas (st_cod, st_pmid, st_brcod, st_qty) select 'PS2P7', pm_id, 'HO', q from promas, (values (7.0), (5.0)) v(q) where pm_cod = 'PS2P7'"}
+                       Assert.True(Srv.fbUPDAquery(m_Constring, s, "", ""), s)
+                   Next
+                   Dim f = OpenFrom(Of GlobalStock)(m.FirmwiseStock)
+                   f.TxtPc.Text = "PS2P7"
+                   Validate(f, "TxtPc_Validating")
+                   f.BtnOk.PerformClick()
+                   Dim t = CType(f.DgvStock.DataSource, DataTable)
+                   Dim r = t.Select("BranchCode = 'HO'").Single()
+                   Assert.Equal(m_sFirm, CStr(r("Firm")))
+                   Assert.Equal(12.0, CDbl(r("Stock")))
+                   Assert.Equal(12.0, Val(f.LblTotal.Text))
+                   f.Close()
+               End Sub)
+    End Sub
 End Class

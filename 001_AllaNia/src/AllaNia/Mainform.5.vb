@@ -678,5 +678,11 @@ Partial Public Class Mainform
         frm.Show()
     End Sub
 
+    Private Sub FirmwiseStock_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FirmwiseStock.Click
+        Dim frmGS As New GlobalStock
+        frmGS.MdiParent = Me
+        frmGS.Show()
+    End Sub
+
 End Class
 End Namespace

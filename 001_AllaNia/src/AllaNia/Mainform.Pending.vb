@@ -308,13 +308,6 @@ Partial Public Class Mainform
         s.Show()
     End Sub
 
-    ' from Mainform.5.vb: GlobalStock
-    Private Sub FirmwiseStock_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FirmwiseStock.Click
-        Dim frmGS As New GlobalStock
-        frmGS.MdiParent = Me
-        frmGS.Show()
-    End Sub
-
     ' from Mainform.5.vb: PoAnalysis
     Private Sub ConsolidatedPOToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ConsolidatedPOToolStripMenuItem.Click
         Dim frm1 As PoAnalysis = New PoAnalysis()
