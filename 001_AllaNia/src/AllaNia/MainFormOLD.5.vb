@@ -381,6 +381,8 @@ Partial Public Class MainFormOLD
     ''' </summary>
     Private Sub PDT_Conversion_Click(sender As Object, e As EventArgs) Handles PDT_Conversion.Click
         Dim n As New StockEntry()
+    Private Sub Productwise_Customerwise_Monthwise_Sales_Click(sender As Object, e As EventArgs) Handles Productwise_Customerwise_Monthwise_Sales.Click
+        Dim n As New ProCusMthSales()
         n.MdiParent = Me
         n.Show()
     End Sub
@@ -395,6 +397,16 @@ Partial Public Class MainFormOLD
         Dim n As New Minus()
         n.MdiParent = Me
         n.Show()
+    Private Sub Month_Wise_Sales_Click(sender As Object, e As EventArgs) Handles Month_Wise_Sales.Click
+        Dim New_Month_Wise_Sales As New MthSalesNew
+        New_Month_Wise_Sales.MdiParent = Me
+        New_Month_Wise_Sales.Show()
+    End Sub
+
+    Private Sub Customer_Wise_GP_Click(sender As Object, e As EventArgs) Handles Customer_Wise_GP.Click
+        Dim new_gp_cus_frm As New GPCUS()
+        new_gp_cus_frm.MdiParent = Me
+        new_gp_cus_frm.Show()
     End Sub
 
 End Class

@@ -926,5 +926,61 @@ Partial Public Class Mainform
         form.Show()
     End Sub
 
+    Private Sub DeptWiseSalesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeptWiseSalesToolStripMenuItem.Click
+        ' The variable here is named forms. It holds only this new instance.
+        Dim forms As New deptwisesales
+        forms.MdiParent = Me
+        forms.Show()
+    End Sub
+
+    Private Sub SalesSummaryToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalesSummaryToolStripMenuItem.Click
+        ' The sales summary menu opens salesmanwise. SalesManWiseSales opens SalesmanwiseDetails.
+        Dim form As New salesmanwise
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    Private Sub ProductwiseCustomerwiseMonthwisesales_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProductwiseCustomerwiseMonthwisesales.Click
+        Dim form As New ProCusMthSales
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    Private Sub ProductWiseGPToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProductWiseGPToolStripMenuItem.Click
+        ' Product-wise GP opens GPProdNew.
+        Dim form As New GPProdNew
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    Private Sub SalesmanwiseDetailsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        ' Opens the same form type as the SalesManWiseSales menu, and each call creates its own
+        ' window.
+        Dim form As New SalesmanwiseDetails
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    Private Sub SalesManWiseSalesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalesManWiseSalesToolStripMenuItem.Click
+        ' Also opened from SalesmanwiseDetailsToolStripMenuItem_Click. Each click adds another
+        ' window.
+        Dim form As New SalesmanwiseDetails
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    Private Sub ToolStripMthsale_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMthsale.Click
+        Dim form As New MthSalesNew
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    Private Sub CustomerWiseGPToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CustomerWiseGPToolStripMenuItem.Click
+        ' Customer-wise GP opens GPCUS.
+        Dim frm As New GPCUS
+        frm.MdiParent = Me
+        frm.Show()
+    End Sub
+
 End Class
 End Namespace

@@ -682,6 +682,28 @@ Partial Public Class Mainform
         Dim frmGS As New GlobalStock
         frmGS.MdiParent = Me
         frmGS.Show()
+    Private Sub DocumentNoInitilizationToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DocumentNoInitilizationToolStripMenuItem.Click
+        Dim p As New VoucherInit
+        p.MdiParent = Me
+        p.Show()
+    End Sub
+
+    Private Sub BackupToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BackupToolStripMenuItem.Click
+        Dim frm1 As New Backup
+        frm1.MdiParent = Me
+        frm1.Show()
+    End Sub
+
+    Private Sub TypewiseSalesReg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TypewiseSalesReg.Click
+        Dim X1 As New TypewiseSales
+        X1.MdiParent = Me
+        X1.Show()
+    End Sub
+
+    Private Sub SalesFlashToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalesFlashToolStripMenuItem.Click
+        Dim x As New SalesFlash
+        x.MdiParent = Me
+        x.Show()
     End Sub
 
 End Class
