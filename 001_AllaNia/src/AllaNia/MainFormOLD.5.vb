@@ -381,6 +381,10 @@ Partial Public Class MainFormOLD
     ''' </summary>
     Private Sub PDT_Conversion_Click(sender As Object, e As EventArgs) Handles PDT_Conversion.Click
         Dim n As New StockEntry()
+        n.MdiParent = Me
+        n.Show()
+    End Sub
+
     Private Sub Productwise_Customerwise_Monthwise_Sales_Click(sender As Object, e As EventArgs) Handles Productwise_Customerwise_Monthwise_Sales.Click
         Dim n As New ProCusMthSales()
         n.MdiParent = Me
@@ -397,6 +401,8 @@ Partial Public Class MainFormOLD
         Dim n As New Minus()
         n.MdiParent = Me
         n.Show()
+    End Sub
+
     Private Sub Month_Wise_Sales_Click(sender As Object, e As EventArgs) Handles Month_Wise_Sales.Click
         Dim New_Month_Wise_Sales As New MthSalesNew
         New_Month_Wise_Sales.MdiParent = Me

@@ -682,6 +682,8 @@ Partial Public Class Mainform
         Dim frmGS As New GlobalStock
         frmGS.MdiParent = Me
         frmGS.Show()
+    End Sub
+
     Private Sub DocumentNoInitilizationToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DocumentNoInitilizationToolStripMenuItem.Click
         Dim p As New VoucherInit
         p.MdiParent = Me

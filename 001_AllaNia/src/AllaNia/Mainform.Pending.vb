@@ -187,18 +187,6 @@ Partial Public Class Mainform
         q.Show()
     End Sub
 
-    ' from Mainform.5.vb: TypewiseSales
-    Private Sub TypewiseSalesReg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TypewiseSalesReg.Click
-        Dim X1 As New TypewiseSales
-        X1.MdiParent = Me
-        X1.Show()
-    ' from Mainform.5.vb: Tracking
-    Private Sub PurchaseApprovalToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PurchaseApprovalToolStripMenuItem.Click
-        Dim frm As New Tracking
-        frm.MdiParent = Me
-        frm.Show()
-    End Sub
-
     ' from Mainform.5.vb: UnUpdReg
     Private Sub PendingTransferToUpdateToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PendingTransferToUpdateToolStripMenuItem.Click
         Dim f As New UnUpdReg
