@@ -1081,5 +1081,49 @@ Partial Public Class DBService
             "left join brmas b on b.br_cod = s.st_brcod where s.st_cod = @code group by s.st_brcod order by s.st_brcod", "code", Trim(Code))
     End Function
 #End Region
+#Region "Indent and purchase order suggestions"
+    ''' <summary>
+    ''' The suggestion rows of an indent or purchase order: the products of the company (Opt 0,
+    ''' PM_CC), supplier (1, PM_SUP), sub group (2, PM_SG) or group (3, PM_IG) Code, or every product
+    ''' (All 1), each with, in packs, its sales of Dtf to Dtt (SQ) and of the current (CMS) and past
+    ''' months (LMS1, 2, 3, 6, 12), its stock (stk), the quantity that covers Into days of those sales
+    ''' over the stock (QTY), its stock level (qty2), the stock of branch Sup (VST_QTY), its last
+    ''' purchase (LPQTY, LPFRQ, LPRT, lpbillno, lpbdt) and the names of its company, sub group, group
+    ''' and supplier. Sales and stock are branch Brcod's, or every branch's when AllBr is set.
+    ''' </summary>
+    Private Function Suggestions(ByVal sCons As String, ByVal Dtf As String, ByVal Brcod As String, ByVal Dtt As String, ByVal Range As Integer, ByVal Into As Double,
+            ByVal Sup As String, ByVal All As Integer, ByVal Dtf1 As String, ByVal Dtt1 As String, ByVal Dtf2 As String, ByVal Dtt2 As String, ByVal CDTF As String, ByVal CDTT As String,
+            ByVal Dtf3 As String, ByVal Dtt3 As String, ByVal Dtf6 As String, ByVal Dtt6 As String, ByVal Dtf12 As String, ByVal Dtt12 As String, ByVal Opt As Integer, ByVal Code As String,
+            ByVal AllBr As Boolean) As DataSet
+        Dim Sold As Func(Of String, String) = Function(P) "coalesce((select sum(d.sd_qty) from saldet d where d.sd_pc = p.pm_cod and (@allbr or d.sd_brcod = @br) " &
+            "and d.sd_dt::date between @" & P & "f and @" & P & "t), 0) / coalesce(nullif(p.pm_un, 0), 1)"
+        Dim Sql As String = "select x.*, greatest(ceil(x.""SQ"" / @range * @into) - x.stk, 0) as ""QTY"" from (select p.pm_cod as tpm_cod, p.pm_nm as tpm_nm, " &
+            "coalesce(nullif(p.pm_un, 0), 1) as tpm_un, " & Sold("s") & " as ""SQ"", " &
+            "coalesce((select sum(s.st_qty) from stomas s where s.st_cod = p.pm_cod and (@allbr or s.st_brcod = @br)), 0) / coalesce(nullif(p.pm_un, 0), 1) as stk, 0 as ""TRA"", " &
+            "coalesce(p.pm_prt, 0) as rt, " & Sold("c") & " as ""CMS"", " & Sold("l1") & " as ""LMS1"", " & Sold("l2") & " as ""LMS2"", " & Sold("l3") & " as ""LMS3"", " &
+            Sold("l6") & " as ""LMS6"", " & Sold("l12") & " as ""LMS12"", coalesce(p.pm_stl, 0) as qty2, " &
+            "coalesce((select sum(s.st_qty) from stomas s where s.st_cod = p.pm_cod and s.st_brcod = @sup), 0) / coalesce(nullif(p.pm_un, 0), 1) as ""VST_QTY"", " &
+            "c.cm_nm as ""CM_NM"", g.sg_nm as ""CT_NM"", e.ge_nm as ""GE_NM"", a.ac_nm as ""SU_NM"", 0 as ""PM_SPL"", 0 as ""SPL"", " &
+            "l.rd_qty as ""LPQTY"", l.rd_frq as ""LPFRQ"", l.rd_prt as ""LPRT"", l.rh_rn as lpbillno, l.rh_bdt as lpbdt " &
+            "from promas p left join commas c on c.cm_cod = p.pm_cc left join sgroup g on g.sg_cod = p.pm_sg left join genmas e on e.ge_cod = p.pm_ig " &
+            "left join acmas a on a.ac_cod = p.pm_sup left join lateral (select d.rd_qty, d.rd_frq, d.rd_prt, h.rh_rn, h.rh_bdt from rctdet d join rcthead h on h.rh_id = d.rd_rhid " &
+            "where d.rd_pc = p.pm_cod and h.rh_flg <> 'C' order by h.rh_dt desc, h.rh_id desc limit 1) l on true " &
+            "where coalesce(p.pm_inactive, 0) = 0 and (@all = 1 or (case @opt when 1 then p.pm_sup when 2 then p.pm_sg when 3 then p.pm_ig else p.pm_cc end) = @code)) x order by x.tpm_nm"
+        Return GetDataSet(sCons, Sql, "br", Trim(Brcod), "allbr", AllBr, "sup", Trim(Sup), "all", All, "opt", Opt, "code", Trim(Code), "range", CDbl(Math.Max(Range, 1)), "into", Into,
+            "sf", StmDate(Dtf).Date, "st", StmDate(Dtt).Date, "cf", StmDate(CDTF).Date, "ct", StmDate(CDTT).Date, "l1f", StmDate(Dtf1).Date, "l1t", StmDate(Dtt1).Date,
+            "l2f", StmDate(Dtf2).Date, "l2t", StmDate(Dtt2).Date, "l3f", StmDate(Dtf3).Date, "l3t", StmDate(Dtt3).Date, "l6f", StmDate(Dtf6).Date, "l6t", StmDate(Dtt6).Date,
+            "l12f", StmDate(Dtf12).Date, "l12t", StmDate(Dtt12).Date)
+    End Function
+
+    ''' <summary>The indent suggestions of branch Brcod (stock of the branch Sup it is raised on in VST_QTY).</summary>
+    Public Function fvcreateINDENT(ByVal sc As String, ByVal Dtf As String, ByVal Brcod As String, ByVal Dtt As String, ByVal range As Integer, ByVal into As Double, ByVal Lev As Integer, ByVal Sup As String, ByVal All As Integer, ByVal DTF1 As String, ByVal DTT1 As String, ByVal DTF2 As String, ByVal DTT2 As String, ByVal CDTF As String, ByVal CDTT As String, ByVal DTF3 As String, ByVal DTT3 As String, ByVal DTF6 As String, ByVal DTT6 As String, ByVal DTF12 As String, ByVal DTT12 As String, ByVal Opt As Integer, ByVal Code As String) As DataSet
+        Return Suggestions(sc, Dtf, Brcod, Dtt, range, into, Sup, All, DTF1, DTT1, DTF2, DTT2, CDTF, CDTT, DTF3, DTT3, DTF6, DTT6, DTF12, DTT12, Opt, Code, False)
+    End Function
+
+    ''' <summary>The purchase order suggestions: sales and stock of every branch (Sopt 0) or of branch Brcod.</summary>
+    Public Function fvcreateLPO(ByVal sc As String, ByVal Dtf As String, ByVal Brcod As String, ByVal Dtt As String, ByVal range As Integer, ByVal into As Double, ByVal Lev As Integer, ByVal Sup As String, ByVal All As Integer, ByVal DTF1 As String, ByVal DTT1 As String, ByVal DTF2 As String, ByVal DTT2 As String, ByVal CDTF As String, ByVal CDTT As String, ByVal DTF3 As String, ByVal DTT3 As String, ByVal DTF6 As String, ByVal DTT6 As String, ByVal DTF12 As String, ByVal DTT12 As String, ByVal Opt As Integer, ByVal Code As String, ByVal Sopt As Integer) As DataSet
+        Return Suggestions(sc, Dtf, Brcod, Dtt, range, into, Sup, All, DTF1, DTT1, DTF2, DTT2, CDTF, CDTT, DTF3, DTT3, DTF6, DTT6, DTF12, DTT12, Opt, Code, Sopt = 0)
+    End Function
+#End Region
 End Class
 End Namespace

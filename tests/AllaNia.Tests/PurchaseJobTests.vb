@@ -470,4 +470,32 @@ Public Class PurchaseJobTests
                    f.Close()
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub An_indent_is_suggested_from_the_periods_sales_over_the_stock()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Dim Srv As New DBService.DBService With {.Url = m_URL}
+                   For Each s In {"insert into commas (cm_cod, cm_nm) values ('PS2C', 'PS2 COMPANY') on conflict do nothing",
+                                  "insert into promas (pm_cod, pm_nm, pm_un, pm_cc, pm_prt) select 'PS2P8', 'PS2 LAMP', 1, 'PS2C', 9 where not exists (select 1 from promas where pm_cod = 'PS2P8')",
+                                  "delete from saldet where sd_pc = 'PS2P8'", "delete from stomas where st_cod = 'PS2P8'",
+                                  "insert into saldet (sd_brcod, sd_pc, sd_dt, sd_qty, sd_no) values ('HO', 'PS2P8', '2026-10-10', 12, 'PS2-S1'), ('HO', 'PS2P8', '2026-10-20', 8, 'PS2-S2')",
+                                  "insert into stomas (st_cod, st_pmid, st_brcod, st_qty) select 'PS2P8', pm_id, 'HO', 5 from promas where pm_cod = 'PS2P8'"}
+                       Assert.True(Srv.fbUPDAquery(m_Constring, s, "", ""), s)
+                   Next
+                   Dim f = OpenFrom(Of Indent)(m.BranchIndentToolStripMenuItem)
+                   f.CmdAddnew.PerformClick()
+                   f.cmbList.SelectedIndex = 0
+                   f.TxtCode.Text = "PS2C"
+                   f.DtpDtf.Value = New Date(2026, 10, 1)
+                   f.DtpDtt.Value = New Date(2026, 10, 31)
+                   f.TxtInto.Text = "30"
+                   f.BtnCreate.PerformClick()
+                   Dim row = Enumerable.Range(1, f.KtFlex1.Rows - 1).Single(Function(i) f.KtFlex1.get_TextMatrix(i, 1) = "PS2P8")
+                   Assert.Equal(20.0, Val(f.KtFlex1.get_TextMatrix(row, 4)))
+                   Assert.Equal(5.0, Val(f.KtFlex1.get_TextMatrix(row, 5)))
+                   Assert.Equal(15.0, Val(f.KtFlex1.get_TextMatrix(row, 7)))
+                   f.Close()
+               End Sub)
+    End Sub
 End Class
