@@ -1125,5 +1125,24 @@ Partial Public Class DBService
         Return Suggestions(sc, Dtf, Brcod, Dtt, range, into, Sup, All, DTF1, DTT1, DTF2, DTT2, CDTF, CDTT, DTF3, DTT3, DTF6, DTT6, DTF12, DTT12, Opt, Code, Sopt = 0)
     End Function
 #End Region
+#Region "GRN entry print"
+    ''' <summary>The GRN entry DVn of branch brcod for its print: its lines with the head, then its account grid's rows and its add/less rows.</summary>
+    Public Function RPT_TRct(ByVal sCons As String, ByVal DVn As Double, ByVal brcod As String, ByVal Wsname As String, ByVal Wpwd As String) As DataSet
+        Using Cn As NpgsqlConnection = Connect(sCons)
+            Dim P() As Object = {"vn", CInt(DVn), "br", Trim(brcod)}
+            Dim Ds As DataSet = Fill(Cn, "select h.trh_vn, h.trh_brcod, h.trh_rn, h.trh_bdt, h.trh_sup, a.ac_nm as su_nm, h.trh_tot, h.trh_disamt, h.trh_taxamt, h.trh_add, h.trh_less, " &
+                "d.trd_sno, d.trd_pc, p.pm_nm, d.trd_batch, d.trd_exp, d.trd_qty, d.trd_frq, d.trd_prt, d.trd_mrp, d.trd_srt, d.trd_tot, d.trd_disamt, d.trd_taxamt, d.trd_net " &
+                "from trcthead h join trctdet d on d.trd_vn = h.trh_vn left join promas p on p.pm_cod = d.trd_pc left join acmas a on a.ac_cod = h.trh_sup " &
+                "where h.trh_vn = @vn and h.trh_brcod = @br order by d.trd_sno", "", P)
+            For Each Typ As Integer In {0, 1}
+                Dim T As DataTable = Fill(Cn, "select r.ra_accod, a.ac_nm, r.ra_amt, r.ra_rem from trctadj r join trcthead h on h.trh_vn = r.ra_vn left join acmas a on a.ac_cod = r.ra_accod " &
+                    "where r.ra_vn = @vn and h.trh_brcod = @br and r.ra_typ = @typ order by r.ra_id", "", New Object() {"vn", CInt(DVn), "br", Trim(brcod), "typ", Typ}).Tables(0)
+                T.TableName = "Table" & Ds.Tables.Count
+                Ds.Tables.Add(T.Copy())
+            Next
+            Return Ds
+        End Using
+    End Function
+#End Region
 End Class
 End Namespace

@@ -498,4 +498,23 @@ Public Class PurchaseJobTests
                    f.Close()
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub A_GRN_entry_prints_with_its_lines()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Seed()
+                   Dim f = GrnOf(m, "PS2-" & (Date.Now.Ticks Mod 100000000), 3)
+                   f.SimpleButton1.PerformClick()
+                   Ui.Until(Function() Ui.Open(Of Rpt_Viewer)() IsNot Nothing)
+                   Dim v = Ui.Open(Of Rpt_Viewer)()
+                   Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "grn-" & Guid.NewGuid().ToString("N") & ".pdf")
+                   Ui.SaveAs = file
+                   v.CrptV.Controls.OfType(Of ToolStrip)().First().Items.Cast(Of ToolStripItem)().First(Function(i) i.Text = "Export").PerformClick()
+                   Ui.Until(Function() IO.File.Exists(file))
+                   Assert.Contains("PS2 SOAP", IO.File.ReadAllText(file, Text.Encoding.ASCII))
+                   v.Close()
+                   f.Close()
+               End Sub)
+    End Sub
 End Class
