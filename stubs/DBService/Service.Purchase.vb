@@ -1144,5 +1144,22 @@ Partial Public Class DBService
         End Using
     End Function
 #End Region
+#Region "Purchase return entry print and GRN lines"
+    ''' <summary>The purchase return being entered DVn of branch brcod for its print: its lines with the head and supplier.</summary>
+    Public Function RPT_TPRETDET(ByVal sCons As String, ByVal DVn As Double, ByVal brcod As String, ByVal Wsname As String, ByVal Wpwd As String) As DataSet
+        Return GetDataSet(sCons, "select h.trh_vn, h.trh_brcod, h.trh_rn, h.trh_bdt, h.trh_sup, a.ac_nm as su_nm, h.trh_tot, h.trh_disamt, h.trh_taxamt, h.trh_rem, " &
+            "d.trd_sno, d.trd_pc, p.pm_nm, d.trd_qty, d.trd_unp, d.trd_prt, d.trd_mrp, d.trd_tot, d.trd_disamt, d.trd_taxamt, d.trd_net from tprethead h " &
+            "join tpretdet d on d.trd_vn = h.trh_vn left join promas p on p.pm_cod = d.trd_pc left join acmas a on a.ac_cod = h.trh_sup " &
+            "where h.trh_vn = @vn and h.trh_brcod = @br order by d.trd_sno", "vn", CInt(DVn), "br", Trim(brcod))
+    End Function
+
+    ''' <summary>The lines of the branch's GRN DVn (not cancelled) that a purchase return loads: quantity in loose units (RD_QTY) and each line's batch (RD_STID).</summary>
+    Public Function fvGetGRNForPret(ByVal sCons As String, ByVal DVn As String, ByVal Brcod As String, ByVal WsName As String, ByVal WsPwd As String) As DataSet
+        Return GetDataSet(sCons, "select d.rd_pc as ""RD_PC"", (d.rd_qty + d.rd_frq) * coalesce(nullif(d.rd_bun, 0), 1) as ""RD_QTY"", d.rd_ptax as ""RD_PTAX"", " &
+            "d.rd_tps as ""RD_TPSP"", d.rd_prt as ""RD_PRT"", d.rd_mrp as ""RD_MRP"", d.rd_srt as ""RD_SRT"", d.rd_dis as ""RD_DIS"", 0 as ""RD_DIS2"", " &
+            "d.rd_disamt as ""RD_DISAMT"", d.rd_taxamt as ""RD_TAXAMT"", d.rd_stid as ""RD_STID"" from rcthead h join rctdet d on d.rd_rhid = h.rh_id " &
+            "where h.rh_grn = @grn and h.rh_brcod = @br and h.rh_flg <> 'C' order by d.rd_sno", "grn", Trim(DVn), "br", Trim(Brcod))
+    End Function
+#End Region
 End Class
 End Namespace

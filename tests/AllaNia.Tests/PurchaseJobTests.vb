@@ -517,4 +517,23 @@ Public Class PurchaseJobTests
                    f.Close()
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub A_purchase_return_entry_prints_with_its_lines()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Seed()
+                   Dim f = ReturnOf(m, 1)
+                   f.SimpleButton1.PerformClick()
+                   Ui.Until(Function() Ui.Open(Of Rpt_Viewer)() IsNot Nothing)
+                   Dim v = Ui.Open(Of Rpt_Viewer)()
+                   Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "pret-" & Guid.NewGuid().ToString("N") & ".pdf")
+                   Ui.SaveAs = file
+                   v.CrptV.Controls.OfType(Of ToolStrip)().First().Items.Cast(Of ToolStripItem)().First(Function(i) i.Text = "Export").PerformClick()
+                   Ui.Until(Function() IO.File.Exists(file))
+                   Assert.Contains("PS2 SHAMPOO", IO.File.ReadAllText(file, Text.Encoding.ASCII))
+                   v.Close()
+                   f.Close()
+               End Sub)
+    End Sub
 End Class
