@@ -179,40 +179,12 @@ Partial Public Class Mainform
         form.Show()
     End Sub
 
-    ' from Mainform.5.vb: StockEntry
-    Private Sub PDTConversionToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PDTConversionToolStripMenuItem.Click
-        Dim frm As New StockEntry
-        frm.MdiParent = Me
-        frm.Show()
-    End Sub
-
-    ' from Mainform.5.vb: PackChange
-    Private Sub PackChangeToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PackChangeToolStripMenuItem.Click
-        Dim P As New PackChange
-        P.MdiParent = Me
-        P.Show()
-    End Sub
-
-    ' from Mainform.5.vb: Minus
-    Private Sub MinusAdjustmentToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MinusAdjustmentToolStripMenuItem.Click
-        Dim m As New Minus
-        m.MdiParent = Me
-        m.Show()
-    End Sub
-
     ' from Mainform.5.vb: QuotDetReg
     Private Sub QtnDetReg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles QtnDetReg.Click
         Dim q As New QuotDetReg
 
         q.MdiParent = Me
         q.Show()
-    End Sub
-
-    ' from Mainform.5.vb: Tracking
-    Private Sub PurchaseApprovalToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PurchaseApprovalToolStripMenuItem.Click
-        Dim frm As New Tracking
-        frm.MdiParent = Me
-        frm.Show()
     End Sub
 
     ' from Mainform.5.vb: UnUpdReg
@@ -229,13 +201,6 @@ Partial Public Class Mainform
         p.Show()
     End Sub
 
-    ' from Mainform.5.vb: GRNCancel
-    Private Sub GrnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GrnCancel.Click
-        Dim GRC As New GRNCancel
-        GRC.MdiParent = Me
-        GRC.Show()
-    End Sub
-
     ' from Mainform.5.vb: ImportPuReg
     Private Sub PurchaseRegisterImportToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PurchaseRegisterImportToolStripMenuItem.Click
         Dim p As New ImportPuReg
@@ -248,13 +213,6 @@ Partial Public Class Mainform
         Dim s As New SalesOrderRegister
         s.MdiParent = Me
         s.Show()
-    End Sub
-
-    ' from Mainform.5.vb: GlobalStock
-    Private Sub FirmwiseStock_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FirmwiseStock.Click
-        Dim frmGS As New GlobalStock
-        frmGS.MdiParent = Me
-        frmGS.Show()
     End Sub
 
     ' from Mainform.5.vb: PoAnalysis
