@@ -304,5 +304,35 @@ Partial Public Class DBService
     End Function
 #End Region
 
+#Region "Purchase order and adhoc registers"
+    ''' <summary>
+    ''' The purchase orders' lines (lpohead, lpodet of sql/accounts.Purchase.sql) dated DTF to Dtto in
+    ''' branch Brcod; Opt 0 every order, 1 the pending ones, 2 the approved ones.
+    ''' </summary>
+    Public Function fvGetLPOReport(ByVal SC As String, ByVal DTF As String, ByVal Dtto As String, ByVal Brcod As String, ByVal Opt As Integer) As DataSet
+        Return GetDataSet(SC, "select h.bi_no, h.bi_vno, h.bi_dt, a.ac_nm, d.bi_sno, d.bi_pmcod, p.pm_nm, p.pm_un, d.bi_qty, d.bi_frq, d.bi_rt, " &
+            "coalesce(nullif(d.bi_amt, 0), d.bi_qty * coalesce(d.bi_rt, 0) - coalesce(d.bi_disamt, 0)) as bi_amt, " &
+            "case when h.bi_flg = 'A' then 'Approved' else 'Pending' end as bi_status " &
+            "from lpohead h join lpodet d on d.bi_vno = h.bi_vno left join promas p on p.pm_cod = d.bi_pmcod left join acmas a on a.ac_cod = h.bi_sucod " &
+            "where h.bi_dt >= @f and h.bi_dt < @t and h.bi_brcod = @bc " &
+            "and (@opt = 0 or (@opt = 1 and h.bi_flg <> 'A') or (@opt = 2 and h.bi_flg = 'A')) order by h.bi_dt, h.bi_vno, d.bi_sno",
+            "f", StmDate(DTF), "t", StmDate(Dtto).AddDays(1), "bc", UCase(Trim(Brcod)), "opt", Opt)
+    End Function
+    ''' <summary>
+    ''' The adhoc pending register: the stock a sale beyond the stock added to the branch (stomas rows
+    ''' whose ST_MI, the quantity sold without stock in loose units, is still above 0) dated Dtfr to
+    ''' Dtto in branch Brcod, in packs, with its value at the purchase rate.
+    ''' </summary>
+    Public Function fvGetAdhocregister(ByVal S As String, ByVal Dtfr As String, ByVal Dtto As String, ByVal Brcod As String) As DataSet
+        Return GetDataSet(S, "select s.st_dt, s.st_cod, p.pm_nm, coalesce(nullif(p.pm_un, 0), 1) as pm_un, " &
+            "s.st_mi::text::float8 / coalesce(nullif(p.pm_un, 0), 1) as st_mi, s.st_prt, " &
+            "s.st_mi::text::float8 / coalesce(nullif(p.pm_un, 0), 1) * coalesce(s.st_prt, 0) as st_value " &
+            "from stomas s left join promas p on p.pm_cod = s.st_cod " &
+            "where coalesce(nullif(trim(s.st_mi::text), ''), '0')::float8 > 0 and s.st_dt >= @f and s.st_dt < @t and s.st_brcod = @bc " &
+            "order by s.st_dt, s.st_cod, s.st_id",
+            "f", StmDate(Dtfr), "t", StmDate(Dtto).AddDays(1), "bc", UCase(Trim(Brcod)))
+    End Function
+#End Region
+
 End Class
 End Namespace

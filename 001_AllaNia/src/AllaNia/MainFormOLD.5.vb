@@ -375,5 +375,11 @@ Partial Public Class MainFormOLD
         new_barcode_print.Show()
     End Sub
 
+    Private Sub Adhoc_Pending_Register_Click(sender As Object, e As EventArgs) Handles Adhoc_Pending_Register.Click
+        Dim Nwadhoc As New AdhocRegNew
+        Nwadhoc.MdiParent = Me
+        Nwadhoc.Show()
+    End Sub
+
 End Class
 End Namespace

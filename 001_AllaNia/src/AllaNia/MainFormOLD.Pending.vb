@@ -162,13 +162,6 @@ Partial Public Class MainFormOLD
         Newquotationreg.Show()
     End Sub
 
-    ' from MainFormOLD.5.vb: AdhocRegNew
-    Private Sub Adhoc_Pending_Register_Click(sender As Object, e As EventArgs) Handles Adhoc_Pending_Register.Click
-        Dim Nwadhoc As New AdhocRegNew
-        Nwadhoc.MdiParent = Me
-        Nwadhoc.Show()
-    End Sub
-
     ' from MainFormOLD.5.vb: PackChange
     Private Sub Pack_Change_Click(sender As Object, e As EventArgs) Handles Pack_Change.Click
         Dim Newpackchangefrm As New PackChange

@@ -926,5 +926,18 @@ Partial Public Class Mainform
         form.Show()
     End Sub
 
+    Private Sub Adhoc_Register_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        ' AdhocRegNew is also opened by the AdhocPendingRegister menu item.
+        Dim product As New AdhocRegNew
+        product.MdiParent = Me
+        product.Show()
+    End Sub
+
+    Private Sub AdhocPendingRegisterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AdhocPendingRegisterToolStripMenuItem.Click
+        Dim form As New AdhocRegNew
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
 End Class
 End Namespace

@@ -648,5 +648,11 @@ Partial Public Class Mainform
         bc.Show()
     End Sub
 
+    Private Sub PendingPurchaseOrderToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PendingPurchaseOrderToolStripMenuItem.Click
+        Dim p As New PendPuOrd
+        p.MdiParent = Me
+        p.Show()
+    End Sub
+
 End Class
 End Namespace

@@ -41,14 +41,6 @@ Partial Public Class Mainform
         billsale.Show()
     End Sub
 
-    ' from Mainform.4.vb: AdhocRegNew
-    Private Sub Adhoc_Register_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        ' AdhocRegNew is also opened by the AdhocPendingRegister menu item.
-        Dim product As New AdhocRegNew
-        product.MdiParent = Me
-        product.Show()
-    End Sub
-
     ' from Mainform.4.vb: SalesmanwiseDetails
     Private Sub SalesmanwiseDetailsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         ' Opens the same form type as the SalesManWiseSales menu, and each call creates its own
@@ -206,13 +198,6 @@ Partial Public Class Mainform
         form.Show()
     End Sub
 
-    ' from Mainform.4.vb: AdhocRegNew
-    Private Sub AdhocPendingRegisterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AdhocPendingRegisterToolStripMenuItem.Click
-        Dim form As New AdhocRegNew
-        form.MdiParent = Me
-        form.Show()
-    End Sub
-
     ' from Mainform.4.vb: PurchaseRegBillwise
     Private Sub BillWisePurhaseToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BillWisePurhaseToolStripMenuItem.Click
         Dim form As New PurchaseRegBillwise
@@ -306,13 +291,6 @@ Partial Public Class Mainform
         Dim x As New SalesFlash
         x.MdiParent = Me
         x.Show()
-    End Sub
-
-    ' from Mainform.5.vb: PendPuOrd
-    Private Sub PendingPurchaseOrderToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PendingPurchaseOrderToolStripMenuItem.Click
-        Dim p As New PendPuOrd
-        p.MdiParent = Me
-        p.Show()
     End Sub
 
     ' from Mainform.5.vb: GRNCancel
