@@ -334,5 +334,153 @@ Partial Public Class DBService
     End Function
 #End Region
 
+#Region "Purchase and purchase return registers (GRN and return tables)"
+    ' The purchase bills (GRN, rcthead of sql/accounts.Purchase.sql, cancelled ones left out) of branch
+    ' @bc dated @f to @t; the register's type is 1 a purchase, 2 a transfer, 3 an international
+    ' purchase (the entry's type, 0 to 2, plus one, in the order of the register's type list).
+    Private Const PurBillHeads As String = "select h.rh_id, h.rh_dt, h.rh_grn, h.rh_rn, h.rh_bdt, h.rh_sup as su_cod, a.ac_nm as su_nm, " &
+        "h.rh_tot, h.rh_taxamt as rh_tax, h.rh_disamt, h.rh_add, h.rh_less, 0::float8 as rh_adj, h.rh_coi, coalesce(h.rh_typ, 0) + 1 as rh_typ, " &
+        "h.rh_curcod, h.rh_currate from rcthead h left join acmas a on a.ac_cod = h.rh_sup " &
+        "where coalesce(h.rh_flg, '') <> 'C' and h.rh_dt >= @f and h.rh_dt < @t and h.rh_brcod = @bc "
+
+    ''' <summary>The purchase register: the GRNs of the branch in the dates (PurchaseRegNew).</summary>
+    Public Function fvGetPurgchagereg(ByVal Scon As String, ByVal Dtfr As String, ByVal Dtto As String, ByVal Brcod As String, ByVal Wsname As String, ByVal WsPwd As String) As DataSet
+        Return GetDataSet(StockCon(Scon), PurBillHeads & "order by h.rh_dt, h.rh_id",
+            "f", StmDate(Dtfr), "t", StmDate(Dtto).AddDays(1), "bc", UCase(Trim(Brcod)))
+    End Function
+
+    ''' <summary>The lines of GRN iD of branch brcod, with the product's name, barcode and selling tax and the head's totals (DcPending spreads them over the lines).</summary>
+    Public Function fvGetPurgchageregdet(ByVal Scon As String, ByVal iD As Double, ByVal brcod As String, ByVal Usr As String, ByVal Pwd As String) As DataSet
+        Return GetDataSet(StockCon(Scon), "select d.rd_pc, p.pm_nm, d.rd_prt, d.rd_srt, d.rd_mrp, d.rd_nrt, d.rd_qty, d.rd_tot as rd_amt, d.rd_disamt, d.rd_taxamt, " &
+            "d.rd_frq, 0::float8 as rd_repl, 0::float8 as rd_sho, d.rd_batch as rd_bn, d.rd_ptax, d.rd_tps as rd_tpsp, d.rd_grn, d.rd_bun, p.pm_uom as rd_unp, p.pm_barcode, " &
+            "h.rh_tot, h.rh_disamt, h.rh_add, h.rh_less, h.rh_exp, 0::float8 as rh_fri from rctdet d join rcthead h on h.rh_id = d.rd_rhid " &
+            "left join promas p on p.pm_cod = d.rd_pc where h.rh_id = @id and h.rh_brcod = @bc order by d.rd_sno, d.rd_id",
+            "id", CInt(iD), "bc", UCase(Trim(brcod)))
+    End Function
+
+    ''' <summary>
+    ''' The purchase returns (prethead, cancelled ones left out) of branch Brcod dated Dtfr to Dtto,
+    ''' in the purchase register's columns; the return's number stands in rh_grn, its type is its
+    ''' entry's (tprethead), plus one.
+    ''' </summary>
+    Public Function fvGetPurchaseRetreg(ByVal Scon As String, ByVal Dtfr As String, ByVal Dtto As String, ByVal Brcod As String, ByVal Wsname As String, ByVal WsPwd As String) As DataSet
+        Return GetDataSet(StockCon(Scon), "select h.rh_id, h.rh_dt, h.rh_no as rh_grn, h.rh_rn, h.rh_bdt, h.rh_sup as su_cod, a.ac_nm as su_nm, h.rh_tot, " &
+            "h.rh_taxamt as rh_tax, h.rh_disamt, h.rh_add, h.rh_less, 0::float8 as rh_adj, 0::float8 as rh_coi, coalesce(t.trh_typ, 0) + 1 as rh_typ " &
+            "from prethead h left join acmas a on a.ac_cod = h.rh_sup left join tprethead t on t.trh_vn = h.rh_vn " &
+            "where coalesce(h.rh_flg, '') <> 'C' and h.rh_dt >= @f and h.rh_dt < @t and h.rh_brcod = @bc order by h.rh_dt, h.rh_id",
+            "f", StmDate(Dtfr), "t", StmDate(Dtto).AddDays(1), "bc", UCase(Trim(Brcod)))
+    End Function
+
+    ''' <summary>The lines of purchase return iD of branch brcod; the selling rate, net rate and batch are its stock batch's.</summary>
+    Public Function fvGetPurchaseretregdet(ByVal Scon As String, ByVal iD As Double, ByVal brcod As String, ByVal Usr As String, ByVal Pwd As String) As DataSet
+        Return GetDataSet(StockCon(Scon), "select d.rd_pc, p.pm_nm, d.rd_prt, s.st_srt as rd_srt, d.rd_mrp, coalesce(s.st_nrt, d.rd_prt) as rd_nrt, d.rd_qty, " &
+            "d.rd_tot as rd_amt, d.rd_disamt, d.rd_taxamt, d.rd_frq, 0::float8 as rd_repl, s.st_bn as rd_bn, d.rd_ptax, p.pm_tps as rd_tpsp " &
+            "from pretdet d join prethead h on h.rh_id = d.rd_rhid left join promas p on p.pm_cod = d.rd_pc left join stomas s on s.st_id = d.rd_stid " &
+            "where h.rh_id = @id and h.rh_brcod = @bc order by d.rd_sno, d.rd_id",
+            "id", CInt(iD), "bc", UCase(Trim(brcod)))
+    End Function
+
+    ' The lines of the GRNs of branch @bc dated @f to @t, of supplier @sup ("" every one), with the
+    ' head's number, dates and supplier and the product's company, group and sub group.
+    Private Const PurBillLines As String = "select h.rh_id, h.rh_grn, h.rh_dt, h.rh_rn, h.rh_bdt, h.rh_sup as su_cod, a.ac_nm as su_nm, d.rd_sno, " &
+        "d.rd_pc as pm_cod, p.pm_nm, coalesce(nullif(p.pm_un, 0), 1) as pm_un, d.rd_prt, d.rd_srt, d.rd_nrt, d.rd_mrp, d.rd_qty, d.rd_frq, d.rd_tot, d.rd_disamt as rd_dis, " &
+        "d.rd_taxamt as rd_tax, d.rd_ptax, cm.cm_nm, ge.ge_nm, sg.sg_nm " &
+        "from rcthead h join rctdet d on d.rd_rhid = h.rh_id left join acmas a on a.ac_cod = h.rh_sup left join promas p on p.pm_cod = d.rd_pc " &
+        "left join commas cm on cm.cm_cod = p.pm_cc left join genmas ge on ge.ge_cod = p.pm_ig left join sgroup sg on sg.sg_cod = p.pm_sg " &
+        "where coalesce(h.rh_flg, '') <> 'C' and h.rh_dt >= @f and h.rh_dt < @t and h.rh_brcod = @bc and (@sup = '' or h.rh_sup = @sup) "
+
+    ''' <summary>
+    ''' The bill-wise purchase (PurchaseBillWise): for each GRN of the dates, branch and supplier a
+    ''' head row (FLG *: the GRN number, the supplier, bill number and date) and its lines with the
+    ''' margin of the selling rate over the net rate and the product's stock in the branch now.
+    ''' </summary>
+    Public Function fvGetPurchaseBillwise(ByVal Scon As String, ByVal dtf As String, ByVal Dtt As String, ByVal Sup As String, ByVal Brcod As String, ByVal Wusr As String, ByVal Wpwd As String) As DataSet
+        Return GetDataSet(Scon, "select Slno, FLG, PM_COD, PM_NM, RD_PRT, RD_SRT, RD_NRT, RD_MRP, RD_MAR, RD_QTY, ST_QTY, RD_FRQ, RD_DIS, RD_TAX, CM_NM, GE_NM, SG_NM from (" &
+            "select distinct rh_dt as o1, rh_id as o2, 0 as o3, null::int as Slno, '*'::citext as FLG, rh_grn as PM_COD, " &
+            "(coalesce(su_nm, '') || ' / ' || coalesce(rh_rn, '') || ' / ' || coalesce(to_char(rh_bdt, 'DD/MM/YYYY'), ''))::citext as PM_NM, " &
+            "null::float8 as RD_PRT, null::float8 as RD_SRT, null::float8 as RD_NRT, null::float8 as RD_MRP, null::float8 as RD_MAR, null::float8 as RD_QTY, " &
+            "null::float8 as ST_QTY, null::float8 as RD_FRQ, null::float8 as RD_DIS, null::float8 as RD_TAX, null::citext as CM_NM, null::citext as GE_NM, null::citext as SG_NM " &
+            "from (" & PurBillLines & ") l union all select rh_dt, rh_id, rd_sno, rd_sno, ''::citext, pm_cod, pm_nm, rd_prt, rd_srt, rd_nrt, rd_mrp, " &
+            "case when coalesce(rd_nrt, 0) = 0 then 0 else round(((rd_srt - rd_nrt) * 100 / rd_nrt)::numeric, 2)::float8 end, rd_qty, " &
+            "(select coalesce(sum(s.st_qty), 0) from stomas s where s.st_cod = l.pm_cod and s.st_brcod = @bc) / pm_un, rd_frq, rd_dis, rd_tax, cm_nm, ge_nm, sg_nm " &
+            "from (" & PurBillLines & ") l) x order by o1, o2, o3",
+            "f", StmDate(dtf), "t", StmDate(Dtt).AddDays(1), "bc", UCase(Trim(Brcod)), "sup", UCase(Trim(Sup)))
+    End Function
+
+    ''' <summary>The bill-wise purchase for its printed report: one row per GRN line with the head's columns (SU_COD, which the report selects on).</summary>
+    Public Function fvGetPurchaseBillwiseCry(ByVal Scon As String, ByVal dtf As String, ByVal Dtt As String, ByVal Sup As String, ByVal Brcod As String, ByVal Wusr As String, ByVal Wpwd As String) As DataSet
+        Return GetDataSet(Scon, "select rh_grn as ""RH_GRN"", rh_dt as ""RH_DT"", rh_rn as ""RH_RN"", rh_bdt as ""RH_BDT"", su_cod as ""SU_COD"", su_nm as ""SU_NM"", " &
+            "pm_cod as ""PM_COD"", pm_nm as ""PM_NM"", rd_qty as ""RD_QTY"", rd_frq as ""RD_FRQ"", rd_prt as ""RD_PRT"", rd_nrt as ""RD_NRT"", rd_srt as ""RD_SRT"", " &
+            "rd_mrp as ""RD_MRP"", rd_dis as ""RD_DIS"", rd_tax as ""RD_TAX"", rd_tot - coalesce(rd_dis, 0) + coalesce(rd_tax, 0) as ""RD_NET"" from (" & PurBillLines & ") l " &
+            "order by rh_dt, rh_id, rd_sno",
+            "f", StmDate(dtf), "t", StmDate(Dtt).AddDays(1), "bc", UCase(Trim(Brcod)), "sup", UCase(Trim(Sup)))
+    End Function
+
+    ' A GRN line (d of rctdet) in the detailed registers' columns.
+    Private Const PurRegLine As String = "d.rd_pc as ""Code"", p.pm_nm as ""Product"", d.rd_qty as ""Qty"", d.rd_frq as ""Free"", d.rd_bun as ""Pack"", " &
+        "d.rd_prt as ""Rate"", coalesce(d.rd_tot, 0) as ""Amount"", coalesce(d.rd_disamt, 0) as ""Discount"", coalesce(d.rd_taxamt, 0) as ""Tax"", " &
+        "coalesce(d.rd_tot, 0) - coalesce(d.rd_disamt, 0) + coalesce(d.rd_taxamt, 0) as ""Net"" "
+
+    ''' <summary>The bill-wise purchase register (PurchaseRegBillwise): every line of the branch's GRNs of the dates, with its GRN's number, date and supplier.</summary>
+    Public Function fvGetPurgchageregBillwise(ByVal Scon As String, ByVal Dtfr As String, ByVal Dtto As String, ByVal Brcod As String, ByVal Wsname As String, ByVal WsPwd As String) As DataSet
+        Return GetDataSet(StockCon(Scon), "select h.rh_grn as ""BillNo"", to_char(h.rh_dt, 'DD/MM/YYYY') as ""Date"", coalesce(a.ac_nm, h.rh_sup) as ""Party"", " & PurRegLine &
+            "from rcthead h join rctdet d on d.rd_rhid = h.rh_id left join acmas a on a.ac_cod = h.rh_sup left join promas p on p.pm_cod = d.rd_pc " &
+            "where coalesce(h.rh_flg, '') <> 'C' and h.rh_dt >= @f and h.rh_dt < @t and h.rh_brcod = @bc order by h.rh_dt, h.rh_id, d.rd_sno, d.rd_id",
+            "f", StmDate(Dtfr), "t", StmDate(Dtto).AddDays(1), "bc", UCase(Trim(Brcod)))
+    End Function
+
+    ' The branch's international purchases (GRN type 2, as the entry's type list has it) of the dates.
+    Private Const ImportBills As String = "from rcthead h left join acmas a on a.ac_cod = h.rh_sup left join currencymas c on c.c_cod = h.rh_curcod " &
+        "where coalesce(h.rh_flg, '') <> 'C' and h.rh_typ = 2 and h.rh_dt >= @f and h.rh_dt < @t and h.rh_brcod = @bc "
+
+    ''' <summary>The import purchase register (ImportPuReg): one row per international purchase, in local money and in its currency.</summary>
+    Public Function fvGetImportPurreg(ByVal Scon As String, ByVal Dtfr As String, ByVal Dtto As String, ByVal Brcod As String, ByVal Wsname As String, ByVal WsPwd As String) As DataSet
+        Return GetDataSet(Scon, "select h.rh_grn as ""GRN"", to_char(h.rh_dt, 'DD/MM/YYYY') as ""Date"", h.rh_rn as ""BillNo"", coalesce(a.ac_nm, h.rh_sup) as ""Supplier"", " &
+            "c.c_nm as ""Currency"", h.rh_currate as ""CurRate"", coalesce(h.rh_tot, 0) as ""Amount"", coalesce(h.rh_disamt, 0) as ""Discount"", coalesce(h.rh_taxamt, 0) as ""Tax"", " &
+            "coalesce(h.rh_add, 0) - coalesce(h.rh_less, 0) + coalesce(h.rh_exp, 0) as ""Charges"", " &
+            "coalesce(h.rh_tot, 0) - coalesce(h.rh_disamt, 0) + coalesce(h.rh_taxamt, 0) + coalesce(h.rh_add, 0) - coalesce(h.rh_less, 0) + coalesce(h.rh_exp, 0) as ""Net"", " &
+            "case when coalesce(h.rh_currate, 0) = 0 then null else (coalesce(h.rh_tot, 0) - coalesce(h.rh_disamt, 0)) / h.rh_currate end as ""ForeignValue"" " &
+            ImportBills & "order by h.rh_dt, h.rh_id",
+            "f", StmDate(Dtfr), "t", StmDate(Dtto).AddDays(1), "bc", UCase(Trim(Brcod)))
+    End Function
+
+    ''' <summary>The import purchase register, detailed: every line of the international purchases, with its GRN's number, date and supplier.</summary>
+    Public Function fvGetimportPurchaseDetailed(ByVal Scon As String, ByVal Dtfr As String, ByVal Dtto As String, ByVal Brcod As String, ByVal Wsname As String, ByVal WsPwd As String) As DataSet
+        Return GetDataSet(Scon, "select h.rh_grn as ""GRN"", to_char(h.rh_dt, 'DD/MM/YYYY') as ""Date"", coalesce(a.ac_nm, h.rh_sup) as ""Supplier"", c.c_nm as ""Currency"", " &
+            PurRegLine & "from rctdet d join (select h.* " & ImportBills & ") h on h.rh_id = d.rd_rhid left join acmas a on a.ac_cod = h.rh_sup " &
+            "left join currencymas c on c.c_cod = h.rh_curcod left join promas p on p.pm_cod = d.rd_pc order by h.rh_dt, h.rh_id, d.rd_sno, d.rd_id",
+            "f", StmDate(Dtfr), "t", StmDate(Dtto).AddDays(1), "bc", UCase(Trim(Brcod)))
+    End Function
+
+    ''' <summary>
+    ''' The transfers pending update (UnUpdReg): the branch's transfers (tfrhead) of the dates that no
+    ''' purchase entry has imported yet (trcthead's TRH_IMPORTID names the transfer it came from).
+    ''' </summary>
+    Public Function fvGetUNUPDTFR(ByVal Scon As String, ByVal Dtfr As String, ByVal Dtto As String, ByVal Brcod As String, ByVal Wsname As String, ByVal WsPwd As String) As DataSet
+        Return GetDataSet(StockCon(Scon), "select h.sh_no as ""BillNo"", to_char(h.sh_dt, 'DD/MM/YYYY') as ""Date"", h.sh_cucod as ""ToBranch"", b.br_nm as ""Branch"", " &
+            "coalesce(h.sh_amt, 0) - coalesce(h.sh_disamt, 0) + coalesce(h.sh_tax, 0) + coalesce(h.sh_cess, 0) as ""Amount"", h.sh_usr as ""User"" " &
+            "from tfrhead h left join brmas b on b.br_cod = h.sh_cucod where h.sh_dt >= @f and h.sh_dt < @t and h.sh_brcod = @bc and coalesce(h.sh_flg, '') <> 'C' " &
+            "and not exists (select 1 from trcthead t where t.trh_importid = h.sh_id) order by h.sh_dt, h.sh_id",
+            "f", StmDate(Dtfr), "t", StmDate(Dtto).AddDays(1), "bc", UCase(Trim(Brcod)))
+    End Function
+
+    ''' <summary>
+    ''' GSTR1 B2B's purchase returns (GSTR1B2B, Purchase Return box): the returns (prethead, cancelled
+    ''' ones left out) from FromDt to ToDt of branch Brcod ("" every branch) to suppliers with a
+    ''' GSTIN, one row per return and tax rate, in the columns of fvGetRptGstR1B2B. Unit does not narrow
+    ''' them: the returns carry no business unit.
+    ''' </summary>
+    Public Function fvGetRptGstPRETR1B2B(ByVal sConnStr As String, ByVal FromDt As String, ByVal ToDt As String, ByVal Brcod As String, ByVal Unit As Integer) As DataSet
+        Return GetDataSet(sConnStr, "select ad.ad_stno as cu_tin, a.ac_nm as cu_nm, h.rh_no as sh_no, h.rh_dt as sh_dt, " &
+            "coalesce(h.rh_tot, 0) - coalesce(h.rh_disamt, 0) + coalesce(h.rh_taxamt, 0) + coalesce(h.rh_add, 0) - coalesce(h.rh_less, 0) as sh_net, " &
+            "coalesce(ad.ad_state, '') as sh_place, 'N'::citext as sh_revch, 'Regular'::citext as sh_typ, ''::citext as ecomgstn, " &
+            "coalesce(d.rd_ptax, 0) as sd_stper, sum(coalesce(d.rd_tot, 0) - coalesce(d.rd_disamt, 0)) as sd_amt, 0::float8 as sd_cess " &
+            "from prethead h join pretdet d on d.rd_rhid = h.rh_id join acmas a on a.ac_cod = h.rh_sup join acaddress ad on ad.ad_acid = a.ac_id " &
+            "where coalesce(h.rh_flg, '') <> 'C' and h.rh_dt >= @f and h.rh_dt < @t and (@bc = '' or h.rh_brcod = @bc) and coalesce(trim(ad.ad_stno), '') <> '' " &
+            "group by h.rh_id, a.ac_nm, ad.ad_stno, ad.ad_state, d.rd_ptax order by h.rh_dt, h.rh_no, h.rh_id, d.rd_ptax",
+            "f", StmDate(FromDt), "t", StmDate(ToDt).AddDays(1), "bc", UCase(Trim(Brcod)))
+    End Function
+#End Region
+
 End Class
 End Namespace

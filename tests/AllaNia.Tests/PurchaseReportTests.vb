@@ -80,4 +80,205 @@ Public Class PurchaseReportTests
                    f.Close()
                End Sub)
     End Sub
+
+    ''' <summary>A posted purchase bill (GRN) of branch HO from BETA SUPPLIERS with one line of product pc (made here too).</summary>
+    Private Shared Sub Grn(no As String, dt As String, typ As Integer, pc As String, prt As Double, nrt As Double, srt As Double, qty As Double, dis As Double, tax As Double, Optional cur As String = "")
+        Sql("delete from rctdet where rd_grn = '" & no & "'; delete from rcthead where rh_grn = '" & no & "'; delete from stomas where st_cod = '" & pc & "'; delete from promas where pm_cod = '" & pc & "'; " &
+            "insert into promas (pm_cod, pm_nm, pm_cc, pm_un) values ('" & pc & "', 'ITEM " & pc & "', 'GEN', 1); " &
+            "insert into rcthead (rh_grn, rh_brcod, rh_dt, rh_bdt, rh_rn, rh_sup, rh_typ, rh_tot, rh_disamt, rh_taxamt" & If(cur = "", "", ", rh_curcod, rh_currate") & ") values ('" & no & "', 'HO', '" & dt & "', '" & dt & "', 'INV-" & no & "', 'S001', " & typ & ", " & prt * qty & ", " & dis & ", " & tax & If(cur = "", "", ", " & cur) & "); " &
+            "insert into rctdet (rd_rhid, rd_grn, rd_brcod, rd_dt, rd_sno, rd_pc, rd_qty, rd_bun, rd_prt, rd_nrt, rd_srt, rd_mrp, rd_tot, rd_disamt, rd_taxamt) " &
+            "select rh_id, rh_grn, 'HO', rh_dt, 1, '" & pc & "', " & qty & ", 1, " & prt & ", " & nrt & ", " & srt & ", " & srt & ", " & prt * qty & ", " & dis & ", " & tax & " from rcthead where rh_grn = '" & no & "'")
+    End Sub
+
+    <Fact>
+    Public Sub Purchase_register_lists_the_purchase_bills_of_the_type_and_a_bills_lines()
+        Grn("PR2G1", "2026-03-10", 0, "PR2P1", 10, 9, 12, 10, 10, 5)
+        Grn("PR2G2", "2026-03-11", 1, "PR2P2", 10, 9, 12, 1, 0, 0)
+        Ui.Run(Sub()
+                   Dim m = T2.Admin()
+                   m.PurchaseRegisterToolStripMenuItem.PerformClick()
+                   Ui.Until(Function() Ui.Open(Of PurchaseRegNew)() IsNot Nothing)
+                   Dim f = Ui.Open(Of PurchaseRegNew)()
+                   f.DtpFr.Value = New Date(2026, 3, 1)
+                   f.DtpTo.Value = New Date(2026, 3, 31)
+                   f.txtBc.Text = "HO"
+                   f.CmbTyp.SelectedIndex = 1
+                   f.BtnGenerate.PerformClick()
+                   Dim t = CType(f.RptView.DataSource, DataTable)
+                   Dim r = t.Select("s_grno = 'PR2G1'")
+                   Assert.Equal(1, r.Length)
+                   Assert.Empty(t.Select("s_grno = 'PR2G2'"))
+                   Assert.Equal("BETA SUPPLIERS", CStr(r(0)("s_sunm")))
+                   Assert.Equal(95.0, CDbl(r(0)("s_net")))
+                   f.RptView.CurrentCell = f.RptView.Rows(t.Rows.IndexOf(r(0))).Cells("s_grno")
+                   T2.Call_(f, "Load_ItemDetails")
+                   Dim d = CType(f.DgvItem.DataSource, DataTable)
+                   Assert.Equal(1, d.Rows.Count)
+                   Assert.Equal("PR2P1", CStr(d.Rows(0)("s_code")))
+                   Assert.Equal(100.0, CDbl(d.Rows(0)("s_amt")))
+                   f.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Purchase_return_register_lists_the_returns_with_their_net()
+        Sql("delete from pretdet where rd_no = 'PR2R1'; delete from prethead where rh_no = 'PR2R1'; delete from promas where pm_cod = 'PR2P9'; " &
+            "insert into promas (pm_cod, pm_nm, pm_cc, pm_un) values ('PR2P9', 'RETURN OIL', 'GEN', 1); " &
+            "insert into prethead (rh_no, rh_brcod, rh_dt, rh_sup, rh_tot, rh_disamt, rh_taxamt) values ('PR2R1', 'HO', '2026-04-12', 'S001', 50, 0, 6); " &
+            "insert into pretdet (rd_rhid, rd_no, rd_brcod, rd_dt, rd_sno, rd_pc, rd_qty, rd_prt, rd_tot, rd_taxamt) select rh_id, rh_no, 'HO', rh_dt, 1, 'PR2P9', 5, 10, 50, 6 from prethead where rh_no = 'PR2R1'")
+        Ui.Run(Sub()
+                   Dim m = T2.Admin()
+                   m.PurchaseReturnRegisterToolStripMenuItem.PerformClick()
+                   Ui.Until(Function() Ui.Open(Of PurchaseRetReg)() IsNot Nothing)
+                   Dim f = Ui.Open(Of PurchaseRetReg)()
+                   f.DtpFr.Value = New Date(2026, 4, 1)
+                   f.DtpTo.Value = New Date(2026, 4, 30)
+                   f.txtBc.Text = "HO"
+                   f.BtnGenerate.PerformClick()
+                   Dim t = CType(f.RptView.DataSource, DataTable)
+                   Dim r = t.Select("s_grno = 'PR2R1'")
+                   Assert.Equal(1, r.Length)
+                   Assert.Equal("BETA SUPPLIERS", CStr(r(0)("s_sunm")))
+                   Assert.Equal(56.0, CDbl(r(0)("s_net")))
+                   f.RptView.CurrentCell = f.RptView.Rows(t.Rows.IndexOf(r(0))).Cells("s_grno")
+                   T2.Call_(f, "Load_ItemDetails")
+                   Dim d = CType(f.DgvItem.DataSource, DataTable)
+                   Assert.Equal("RETURN OIL", CStr(d.Rows(0)("s_pmnm")))
+                   Assert.Equal(5.0, CDbl(d.Rows(0)("s_qty")))
+                   f.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Bill_wise_purchase_shows_each_bill_with_its_lines_margin_and_stock()
+        Grn("PR2G3", "2026-05-14", 0, "PR2P3", 10, 8, 12, 4, 0, 0)
+        Sql("insert into stomas (st_cod, st_brcod, st_qty, st_prt) values ('PR2P3', 'HO', 7, 10)")
+        Ui.Run(Sub()
+                   Dim m = T2.Admin()
+                   Dim f As New PurchaseBillWise
+                   f.MdiParent = m
+                   f.Show()
+                   f.DtpDt.Value = New Date(2026, 5, 1)
+                   f.DtpDtt.Value = New Date(2026, 5, 31)
+                   f.Txtsupcode.Text = "S001"
+                   f.txtBc.Text = "HO"
+                   f.BtnGenerate.PerformClick()
+                   Dim t = CType(f.RptView.DataSource, DataTable)
+                   Dim h = t.Select("PM_COD = 'PR2G3'")
+                   Assert.Equal(1, h.Length)
+                   Assert.Equal("*", CStr(h(0)("FLG")))
+                   Dim l = t.Rows(t.Rows.IndexOf(h(0)) + 1)
+                   Assert.Equal("PR2P3", CStr(l("PM_COD")))
+                   Assert.Equal(50.0, CDbl(l("RD_MAR")))
+                   Assert.Equal(7.0, CDbl(l("ST_QTY")))
+                   f.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Purchase_register_billwise_lists_the_lines_of_each_bill()
+        Grn("PR2G4", "2026-06-16", 0, "PR2P4", 20, 20, 25, 3, 6, 3)
+        Ui.Run(Sub()
+                   Dim m = T2.Admin()
+                   m.BillWisePurhaseToolStripMenuItem.PerformClick()
+                   Ui.Until(Function() Ui.Open(Of PurchaseRegBillwise)() IsNot Nothing)
+                   Dim f = Ui.Open(Of PurchaseRegBillwise)()
+                   f.DtpFr.Value = New Date(2026, 6, 1)
+                   f.DtPto.Value = New Date(2026, 6, 30)
+                   f.txtBc.Text = "HO"
+                   Ui.Messages.Clear()
+                   f.BtnOk.PerformClick()
+                   Ui.Until(Function() f.DgvPur.DataSource IsNot Nothing OrElse Ui.LastMessage() IsNot Nothing)
+                   Assert.True(Ui.LastMessage() Is Nothing, String.Join(" | ", Ui.Messages))
+                   Dim r = CType(f.DgvPur.DataSource, DataTable).Select("BillNo = 'PR2G4'")
+                   Assert.Equal(1, r.Length)
+                   Assert.Equal("BETA SUPPLIERS", CStr(r(0)("Party")))
+                   Assert.Equal("ITEM PR2P4", CStr(r(0)("Product")))
+                   Assert.Equal(57.0, CDbl(r(0)("Net")))
+                   f.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Purchase_register_import_lists_the_international_purchases()
+        Sql("insert into currencymas (c_cod, c_nm, c_rate) values (97, 'PR2 DOLLAR', 80) on conflict do nothing")
+        Grn("PR2G5", "2026-07-18", 2, "PR2P5", 800, 800, 900, 10, 0, 0, "97, 80")
+        Grn("PR2G6", "2026-07-19", 0, "PR2P6", 10, 10, 12, 1, 0, 0)
+        Ui.Run(Sub()
+                   Dim m = T2.Admin()
+                   m.PurchaseRegisterImportToolStripMenuItem.PerformClick()
+                   Ui.Until(Function() Ui.Open(Of ImportPuReg)() IsNot Nothing)
+                   Dim f = Ui.Open(Of ImportPuReg)()
+                   f.DtpFr.Value = New Date(2026, 7, 1)
+                   f.DtPto.Value = New Date(2026, 7, 31)
+                   f.txtBc.Text = "HO"
+                   Ui.Messages.Clear()
+                   f.BtnOk.PerformClick()
+                   Ui.Until(Function() f.DgvImp.DataSource IsNot Nothing OrElse Ui.LastMessage() IsNot Nothing)
+                   Assert.True(Ui.LastMessage() Is Nothing, String.Join(" | ", Ui.Messages))
+                   Dim t = CType(f.DgvImp.DataSource, DataTable)
+                   Assert.Empty(t.Select("GRN = 'PR2G6'"))
+                   Dim r = t.Select("GRN = 'PR2G5'")
+                   Assert.Equal("PR2 DOLLAR", CStr(r(0)("Currency")))
+                   Assert.Equal(100.0, CDbl(r(0)("ForeignValue")))
+                   f.CmbOpt.SelectedIndex = 1
+                   f.BtnOk.PerformClick()
+                   Ui.Until(Function() f.DgvImp.DataSource IsNot Nothing AndAlso CType(f.DgvImp.DataSource, DataTable).Columns.Contains("Product"))
+                   r = CType(f.DgvImp.DataSource, DataTable).Select("GRN = 'PR2G5'")
+                   Assert.Equal("ITEM PR2P5", CStr(r(0)("Product")))
+                   f.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Pending_transfer_to_update_leaves_out_the_transfers_taken_in()
+        Sql("delete from trcthead where trh_vn = 9699; delete from tfrhead where sh_no in ('PR2T1', 'PR2T2'); " &
+            "insert into tfrhead (sh_no, sh_brcod, sh_dt, sh_cucod, sh_amt) values ('PR2T1', 'HO', '2026-02-20', 'B2', 120), ('PR2T2', 'HO', '2026-02-21', 'B2', 80); " &
+            "insert into trcthead (trh_vn, trh_brcod, trh_dt, trh_importid, trh_importtype) select 9699, 'B2', '2026-02-22', sh_id, 1 from tfrhead where sh_no = 'PR2T2'")
+        Ui.Run(Sub()
+                   Dim m = T2.Admin()
+                   m.PendingTransferToUpdateToolStripMenuItem.PerformClick()
+                   Ui.Until(Function() Ui.Open(Of UnUpdReg)() IsNot Nothing)
+                   Dim f = Ui.Open(Of UnUpdReg)()
+                   f.DtpFr.Value = New Date(2026, 2, 1)
+                   f.DtPto.Value = New Date(2026, 2, 28)
+                   f.txtBc.Text = "HO"
+                   Ui.Messages.Clear()
+                   f.BtnOk.PerformClick()
+                   Ui.Until(Function() f.DgvTfr.DataSource IsNot Nothing OrElse Ui.LastMessage() IsNot Nothing)
+                   Assert.True(Ui.LastMessage() Is Nothing, String.Join(" | ", Ui.Messages))
+                   Dim t = CType(f.DgvTfr.DataSource, DataTable)
+                   Assert.Equal(1, t.Select("BillNo = 'PR2T1'").Length)
+                   Assert.Empty(t.Select("BillNo = 'PR2T2'"))
+                   Assert.Equal(120.0, CDbl(t.Select("BillNo = 'PR2T1'")(0)("Amount")))
+                   f.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Gstr1_b2b_adds_the_purchase_returns_to_registered_suppliers()
+        Ui.Run(Sub() T2.Admin())
+        T2.Account("PR2SUP", "PR2 REGD SUPPLIER", "SC")
+        Sql("update acaddress set ad_stno = '32PRTWO1234F1Z5', ad_state = '32' where ad_acid = (select ac_id from acmas where ac_cod = 'PR2SUP'); " &
+            "delete from pretdet where rd_no = 'PR2R2'; delete from prethead where rh_no = 'PR2R2'; " &
+            "insert into prethead (rh_no, rh_brcod, rh_dt, rh_sup, rh_tot, rh_disamt, rh_taxamt) values ('PR2R2', 'HO', '2026-01-22', 'PR2SUP', 200, 0, 24); " &
+            "insert into pretdet (rd_rhid, rd_no, rd_brcod, rd_dt, rd_sno, rd_pc, rd_qty, rd_prt, rd_ptax, rd_tot, rd_taxamt) select rh_id, rh_no, 'HO', rh_dt, 1, 'PR2P9', 2, 100, 12, 200, 24 from prethead where rh_no = 'PR2R2'")
+        Ui.Run(Sub()
+                   Dim m = T2.Admin()
+                   Dim f As New GSTR1B2B
+                   f.MdiParent = m
+                   f.Show()
+                   f.DtpFr.Value = New Date(2026, 1, 1)
+                   f.DtpTo.Value = New Date(2026, 1, 31)
+                   f.txtBc.Text = "HO"
+                   f.Chkpret.Checked = True
+                   f.BtnGenerate.PerformClick()
+                   Dim r = f.RptView.Rows.Cast(Of DataGridViewRow).Where(Function(x) Not x.IsNewRow AndAlso CStr(x.Cells("billno").Value) = "PR2R2").ToList()
+                   Assert.Equal(1, r.Count)
+                   Assert.Equal("32PRTWO1234F1Z5", CStr(r(0).Cells("GSTIN").Value))
+                   Assert.Equal(224.0, CDbl(r(0).Cells("NET").Value))
+                   Assert.Equal(200.0, CDbl(r(0).Cells("txble").Value))
+                   f.Close()
+               End Sub)
+    End Sub
 End Class

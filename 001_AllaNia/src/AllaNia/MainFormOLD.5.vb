@@ -381,5 +381,11 @@ Partial Public Class MainFormOLD
         Nwadhoc.Show()
     End Sub
 
+    Private Sub Bill_Wise_Purchase_Click(sender As Object, e As EventArgs) Handles Bill_Wise_Purchase.Click
+        Dim New_Billwise_purchase As New PurchaseRegBillwise()
+        New_Billwise_purchase.MdiParent = Me
+        New_Billwise_purchase.Show()
+    End Sub
+
 End Class
 End Namespace

@@ -148,13 +148,6 @@ Partial Public Class MainFormOLD
         M.Show()
     End Sub
 
-    ' from MainFormOLD.5.vb: PurchaseRegBillwise
-    Private Sub Bill_Wise_Purchase_Click(sender As Object, e As EventArgs) Handles Bill_Wise_Purchase.Click
-        Dim New_Billwise_purchase As New PurchaseRegBillwise()
-        New_Billwise_purchase.MdiParent = Me
-        New_Billwise_purchase.Show()
-    End Sub
-
     ' from MainFormOLD.5.vb: QTNRegNew
     Private Sub Quotation_Register_Click(sender As Object, e As EventArgs) Handles Quotation_Register.Click
         Dim Newquotationreg As New QTNRegNew

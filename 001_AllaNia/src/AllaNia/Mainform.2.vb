@@ -349,6 +349,14 @@ Partial Public Class Mainform
         Lobj.Focus()
     End Sub
 
+    Private Sub PurchaseRegisterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+
+        Dim Lobj As New PurchaseRegNew
+        Lobj.MdiParent = Me
+        Lobj.Show()
+
+    End Sub
+
 End Class
 
 End Namespace

@@ -939,5 +939,28 @@ Partial Public Class Mainform
         form.Show()
     End Sub
 
+    Private Sub ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        ' purchaseregbillwise is the same type as PurchaseRegBillwise, which the BillWisePurhase
+        ' menu also opens.
+        Dim form As New purchaseregbillwise
+        form.MdiParent = Me
+        form.Show()
+
+    End Sub
+
+    Private Sub PurchaseRegisterToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PurchaseRegisterToolStripMenuItem.Click
+        ' The purchase register in the purchase menu opens PurchaseRegNew. The accounts purchase
+        ' register opens AcPurRegNew.
+        Dim form As New PurchaseRegNew
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    Private Sub BillWisePurhaseToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BillWisePurhaseToolStripMenuItem.Click
+        Dim form As New PurchaseRegBillwise
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
 End Class
 End Namespace

@@ -654,5 +654,17 @@ Partial Public Class Mainform
         p.Show()
     End Sub
 
+    Private Sub PendingTransferToUpdateToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PendingTransferToUpdateToolStripMenuItem.Click
+        Dim f As New UnUpdReg
+        f.MdiParent = Me
+        f.Show()
+    End Sub
+
+    Private Sub PurchaseRegisterImportToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PurchaseRegisterImportToolStripMenuItem.Click
+        Dim p As New ImportPuReg
+        p.MdiParent = Me
+        p.Show()
+    End Sub
+
 End Class
 End Namespace

@@ -13,15 +13,6 @@ Partial Public Class Mainform
 
     End Sub
 
-    ' from Mainform.2.vb: PurchaseRegNew
-    Private Sub PurchaseRegisterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-
-        Dim Lobj As New PurchaseRegNew
-        Lobj.MdiParent = Me
-        Lobj.Show()
-
-    End Sub
-
     ' from Mainform.4.vb: gpbill
     Private Sub BillwiseGPToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         ' gpbill differs from GpBil, which the BillWiseGP menu opens, by more than case, so they
@@ -48,16 +39,6 @@ Partial Public Class Mainform
         Dim form As New SalesmanwiseDetails
         form.MdiParent = Me
         form.Show()
-    End Sub
-
-    ' from Mainform.4.vb: purchaseregbillwise
-    Private Sub ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        ' purchaseregbillwise is the same type as PurchaseRegBillwise, which the BillWisePurhase
-        ' menu also opens.
-        Dim form As New purchaseregbillwise
-        form.MdiParent = Me
-        form.Show()
-
     End Sub
 
     ' from Mainform.4.vb: Tfrcopy
@@ -189,22 +170,6 @@ Partial Public Class Mainform
         form.Show()
     End Sub
 
-    ' from Mainform.4.vb: PurchaseRegNew
-    Private Sub PurchaseRegisterToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PurchaseRegisterToolStripMenuItem.Click
-        ' The purchase register in the purchase menu opens PurchaseRegNew. The accounts purchase
-        ' register opens AcPurRegNew.
-        Dim form As New PurchaseRegNew
-        form.MdiParent = Me
-        form.Show()
-    End Sub
-
-    ' from Mainform.4.vb: PurchaseRegBillwise
-    Private Sub BillWisePurhaseToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BillWisePurhaseToolStripMenuItem.Click
-        Dim form As New PurchaseRegBillwise
-        form.MdiParent = Me
-        form.Show()
-    End Sub
-
     ' from Mainform.4.vb: UPDStocklist
     Private Sub UpdatedPDTStockReportToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UpdatedPDTStockReportToolStripMenuItem.Click
         Dim form As New UPDStocklist
@@ -279,13 +244,6 @@ Partial Public Class Mainform
         frm.Show()
     End Sub
 
-    ' from Mainform.5.vb: UnUpdReg
-    Private Sub PendingTransferToUpdateToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PendingTransferToUpdateToolStripMenuItem.Click
-        Dim f As New UnUpdReg
-        f.MdiParent = Me
-        f.Show()
-    End Sub
-
     ' from Mainform.5.vb: SalesFlash
     Private Sub SalesFlashToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalesFlashToolStripMenuItem.Click
         Dim x As New SalesFlash
@@ -298,13 +256,6 @@ Partial Public Class Mainform
         Dim GRC As New GRNCancel
         GRC.MdiParent = Me
         GRC.Show()
-    End Sub
-
-    ' from Mainform.5.vb: ImportPuReg
-    Private Sub PurchaseRegisterImportToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PurchaseRegisterImportToolStripMenuItem.Click
-        Dim p As New ImportPuReg
-        p.MdiParent = Me
-        p.Show()
     End Sub
 
     ' from Mainform.5.vb: VoucherInit

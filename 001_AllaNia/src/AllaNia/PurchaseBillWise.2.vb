@@ -108,7 +108,7 @@ Public Class PurchaseBillWise
                 .Item("RD_SRT").DisplayIndex = 4
                 .Item("RD_SRT").ReadOnly = True
                 .Item("RD_SRT").HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleRight
-                .Item("RD_sRT").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+                .Item("RD_SRT").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
                 .Item("RD_SRT").DefaultCellStyle.Format = "N" & Trim(Str(m_IDecpos))
                 .Item("RD_NRT").Width = 75
                 .Item("RD_NRT").HeaderText = "Net.Rate"
@@ -159,9 +159,9 @@ Public Class PurchaseBillWise
                 .Item("RD_TAX").Width = 75
                 .Item("RD_TAX").HeaderText = "Tax"
                 .Item("RD_TAX").DisplayIndex = 12
-                .Item("RD_tAX").HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleRight
-                .Item("RD_tAX").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-                .Item("RD_tax").DefaultCellStyle.Format = "N" & Trim(Str(m_IDecpos))
+                .Item("RD_TAX").HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleRight
+                .Item("RD_TAX").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+                .Item("RD_TAX").DefaultCellStyle.Format = "N" & Trim(Str(m_IDecpos))
                 .Item("CM_NM").Width = 200
                 .Item("CM_NM").HeaderText = "Company"
                 .Item("CM_NM").DisplayIndex = 13

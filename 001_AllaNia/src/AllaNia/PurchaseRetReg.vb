@@ -117,18 +117,16 @@ nxt:
         RptView.ColumnHeadersDefaultCellStyle.BackColor = Color.SteelBlue
         RptView.ColumnHeadersDefaultCellStyle.ForeColor = Color.White
         With RptView.Columns
-            ' Column lookup by name ignores case, so "S_slno" finds the column created as
-            ' "s_slno".
-            .Item("S_slno").Width = 30 : .Item("S_slno").HeaderText = "No" : .Item("S_slno").DisplayIndex = 0
-            .Item("S_slno").ReadOnly = True
-            .Item("S_dt").Width = 100 : .Item("S_dt").HeaderText = "Date" : .Item("S_dt").DisplayIndex = 1
-            .Item("S_dt").ReadOnly = True
+            .Item("s_slno").Width = 30 : .Item("s_slno").HeaderText = "No" : .Item("s_slno").DisplayIndex = 0
+            .Item("s_slno").ReadOnly = True
+            .Item("s_dt").Width = 100 : .Item("s_dt").HeaderText = "Date" : .Item("s_dt").DisplayIndex = 1
+            .Item("s_dt").ReadOnly = True
             .Item("s_grno").Width = 100 : .Item("s_grno").HeaderText = "No" : .Item("s_grno").DisplayIndex = 2
             .Item("s_grno").ReadOnly = True
             .Item("s_no").Width = 100 : .Item("s_no").HeaderText = "Bill No" : .Item("s_no").DisplayIndex = 3 : .Item("s_no").Visible = False
             .Item("s_bdt").HeaderText = "B.Date" : .Item("s_bdt").Width = 100 : .Item("s_bdt").DisplayIndex = 4 : .Item("s_bdt").Visible = False
             .Item("s_sunm").HeaderText = "Supplier" : .Item("s_sunm").Width = 200 : .Item("s_sunm").DisplayIndex = 5 : .Item("s_sunm").Visible = True
-            .Item("S_amt").HeaderText = "Amount" : .Item("S_amt").Width = 100 : .Item("S_amt").DisplayIndex = 6 : .Item("S_amt").Visible = True
+            .Item("s_amt").HeaderText = "Amount" : .Item("s_amt").Width = 100 : .Item("s_amt").DisplayIndex = 6 : .Item("s_amt").Visible = True
             .Item("s_amt").HeaderCell.Style.Alignment = DataGridViewContentAlignment.BottomRight
             .Item("s_amt").DefaultCellStyle.Alignment = DataGridViewContentAlignment.BottomRight
             .Item("s_dis").HeaderText = "Discount" : .Item("s_dis").Width = 100 : .Item("s_dis").DisplayIndex = 7
@@ -208,10 +206,10 @@ nxt:
         DgvItem.ColumnHeadersDefaultCellStyle.BackColor = Color.SteelBlue
         DgvItem.ColumnHeadersDefaultCellStyle.ForeColor = Color.White
         With DgvItem.Columns
-            .Item("S_slno").Width = 30 : .Item("S_slno").HeaderText = "No" : .Item("S_slno").DisplayIndex = 0
-            .Item("S_slno").ReadOnly = True
-            .Item("S_code").Width = 100 : .Item("S_code").HeaderText = "Code" : .Item("S_code").DisplayIndex = 1
-            .Item("S_code").ReadOnly = True
+            .Item("s_slno").Width = 30 : .Item("s_slno").HeaderText = "No" : .Item("s_slno").DisplayIndex = 0
+            .Item("s_slno").ReadOnly = True
+            .Item("s_code").Width = 100 : .Item("s_code").HeaderText = "Code" : .Item("s_code").DisplayIndex = 1
+            .Item("s_code").ReadOnly = True
             .Item("s_pmnm").Width = 250 : .Item("s_pmnm").HeaderText = "Item" : .Item("s_pmnm").DisplayIndex = 2
             .Item("s_pmnm").ReadOnly = True
             .Item("s_prt").Width = 100 : .Item("s_prt").HeaderText = "By.rate" : .Item("s_prt").DisplayIndex = 3
@@ -219,10 +217,10 @@ nxt:
             .Item("s_srt").HeaderText = "Se.Rate" : .Item("s_srt").Width = 100 : .Item("s_srt").DisplayIndex = 4
             .Item("s_srt").ReadOnly = True
             .Item("s_mrp").HeaderText = "M.R.P" : .Item("s_mrp").Width = 100 : .Item("s_mrp").DisplayIndex = 5 : .Item("s_mrp").Visible = True
-            .Item("S_NRT").HeaderText = "Net.Rate" : .Item("S_NRT").Width = 100 : .Item("S_NRT").DisplayIndex = 6 : .Item("S_NRT").Visible = True
-            .Item("s_NRT").HeaderCell.Style.Alignment = DataGridViewContentAlignment.BottomRight
-            .Item("s_NRT").DefaultCellStyle.Alignment = DataGridViewContentAlignment.BottomRight
-            .Item("S_qty").HeaderText = "Qty" : .Item("S_qty").Width = 100 : .Item("S_qty").DisplayIndex = 7 : .Item("S_qty").Visible = True
+            .Item("s_nrt").HeaderText = "Net.Rate" : .Item("s_nrt").Width = 100 : .Item("s_nrt").DisplayIndex = 6 : .Item("s_nrt").Visible = True
+            .Item("s_nrt").HeaderCell.Style.Alignment = DataGridViewContentAlignment.BottomRight
+            .Item("s_nrt").DefaultCellStyle.Alignment = DataGridViewContentAlignment.BottomRight
+            .Item("s_qty").HeaderText = "Qty" : .Item("s_qty").Width = 100 : .Item("s_qty").DisplayIndex = 7 : .Item("s_qty").Visible = True
             .Item("s_qty").HeaderCell.Style.Alignment = DataGridViewContentAlignment.BottomRight
             .Item("s_qty").DefaultCellStyle.Alignment = DataGridViewContentAlignment.BottomRight
             .Item("s_amt").HeaderText = "Amount" : .Item("s_amt").Width = 100 : .Item("s_amt").DisplayIndex = 8
@@ -255,7 +253,7 @@ nxt:
 
             ' In a single-line If every colon-separated statement is conditional, so all four
             ' tax-related columns are hidden together when tax is off.
-            If m_Sysc.Tax = 0 Then .Item("s_stax").Visible = False : .Item("s_Ptax").Visible = False : .Item("s_tax").Visible = False : .Item("s_REPL").Visible = False
+            If m_Sysc.Tax = 0 Then .Item("s_stax").Visible = False : .Item("s_ptax").Visible = False : .Item("s_tax").Visible = False : .Item("s_repl").Visible = False
         End With
        
         DgvItem.Focus()
