@@ -8,6 +8,9 @@
 ' The stock statement, ledger and movement and the non-moving items take the stock's movements from
 ' the sales and delivery note lines (sql/accounts.Sales.sql) and the posted stock adjustments
 ' (sql/accounts.Purchase.sql); the indent report reads the branch indents (sql/accounts.Purchase.sql).
+' The purchase order, purchase and purchase return registers read the purchase orders (lpohead,
+' lpodet), the posted GRNs (rcthead, rctdet) and purchase returns (prethead, pretdet) of
+' sql/accounts.Purchase.sql; the pending transfers the branch transfers (tfrhead, sql/accounts.Sales.sql).
 Imports System.Xml
 Imports Npgsql
 
@@ -453,14 +456,17 @@ Partial Public Class DBService
     End Function
 
     ''' <summary>
-    ''' The transfers pending update (UnUpdReg): the branch's transfers (tfrhead) of the dates that no
-    ''' purchase entry has imported yet (trcthead's TRH_IMPORTID names the transfer it came from).
+    ''' The transfers pending update (UnUpdReg): the branch's transfers (tfrhead) of the dates that the
+    ''' branch they went to has not yet taken in: no GRN of that branch (rcthead) holds the transfer's
+    ''' number as its bill number with the sending branch's account (BR_ACCOD) as supplier, as the
+    ''' purchase entry's import fills them in.
     ''' </summary>
     Public Function fvGetUNUPDTFR(ByVal Scon As String, ByVal Dtfr As String, ByVal Dtto As String, ByVal Brcod As String, ByVal Wsname As String, ByVal WsPwd As String) As DataSet
         Return GetDataSet(StockCon(Scon), "select h.sh_no as ""BillNo"", to_char(h.sh_dt, 'DD/MM/YYYY') as ""Date"", h.sh_cucod as ""ToBranch"", b.br_nm as ""Branch"", " &
             "coalesce(h.sh_amt, 0) - coalesce(h.sh_disamt, 0) + coalesce(h.sh_tax, 0) + coalesce(h.sh_cess, 0) as ""Amount"", h.sh_usr as ""User"" " &
             "from tfrhead h left join brmas b on b.br_cod = h.sh_cucod where h.sh_dt >= @f and h.sh_dt < @t and h.sh_brcod = @bc and coalesce(h.sh_flg, '') <> 'C' " &
-            "and not exists (select 1 from trcthead t where t.trh_importid = h.sh_id) order by h.sh_dt, h.sh_id",
+            "and not exists (select 1 from rcthead r where r.rh_brcod = h.sh_cucod and r.rh_rn = h.sh_no and coalesce(r.rh_flg, '') <> 'C' " &
+            "and r.rh_sup = (select s.br_accod from brmas s where s.br_cod = h.sh_brcod)) order by h.sh_dt, h.sh_id",
             "f", StmDate(Dtfr), "t", StmDate(Dtto).AddDays(1), "bc", UCase(Trim(Brcod)))
     End Function
 

@@ -91,31 +91,58 @@ Public Class PurchaseReportTests
     End Sub
 
     <Fact>
-    Public Sub Purchase_register_lists_the_purchase_bills_of_the_type_and_a_bills_lines()
-        Grn("PR2G1", "2026-03-10", 0, "PR2P1", 10, 9, 12, 10, 10, 5)
-        Grn("PR2G2", "2026-03-11", 1, "PR2P2", 10, 9, 12, 1, 0, 0)
+    Public Sub Purchase_register_lists_a_posted_grn_and_its_lines()
         Ui.Run(Sub()
                    Dim m = T2.Admin()
-                   m.PurchaseRegisterToolStripMenuItem.PerformClick()
-                   Ui.Until(Function() Ui.Open(Of PurchaseRegNew)() IsNot Nothing)
-                   Dim f = Ui.Open(Of PurchaseRegNew)()
-                   f.DtpFr.Value = New Date(2026, 3, 1)
-                   f.DtpTo.Value = New Date(2026, 3, 31)
+                   Account("PR2GSUP", "PR2 GRN SUPPLIER", "SC")
+                   Account("PR2PUR", "PR2 PURCHASE", "PU")
+                   Sql("update acmas set ac_typ = 1 where ac_cod = 'PR2GSUP'; delete from promas where pm_cod = 'PR2P0' and not exists (select 1 from stomas where st_cod = 'PR2P0'); " &
+                       "insert into promas (pm_cod, pm_nm, pm_un, pm_prt, pm_srt, pm_mrp, pm_puaccod) select 'PR2P0', 'PR2 BROOM', 1, 8, 10, 12, 'PR2PUR' where not exists (select 1 from promas where pm_cod = 'PR2P0')")
+                   ' A GRN posted through GRN Entry, its line loaded through its DataLoader.
+                   Dim g = OpenFrom(Of Purchase)(m.GRNEntryToolStripMenuItem)
+                   g.txtSupCode.Text = "PR2GSUP"
+                   Validate(g, "txtSupCode_Validating")
+                   g.txtBillNo.Text = "PR2-" & (Date.Now.Ticks Mod 100000000)
+                   Dim tm As New System.Windows.Forms.Timer With {.Interval = 200}
+                   AddHandler tm.Tick, Sub()
+                                           Dim d = Ui.Open(Of DataLoader)()
+                                           If d Is Nothing OrElse Not d.Visible Then Exit Sub
+                                           tm.Stop()
+                                           Clipboard.SetText(String.Join(vbTab, {"PR2P0", "PR2 BROOM", "5", "0", "8", "0", "0", "B1", "", "", "10", "12", "0"}) & vbCrLf)
+                                           d.BtnPaste.PerformClick()
+                                           d.BtnOk.PerformClick()
+                                       End Sub
+                   tm.Start()
+                   g.BtnDataloader.PerformClick()
+                   Ui.AnswerYes = True
+                   Try
+                       g.BtnUpdate.PerformClick()
+                   Finally
+                       Ui.AnswerYes = False
+                   End Try
+                   Dim grn = g.LblGrn.Text
+                   Assert.False(String.IsNullOrEmpty(grn), String.Join(" | ", Ui.Messages))
+                   g.Close()
+                   Dim f = OpenFrom(Of PurchaseRegNew)(m.PurchaseRegisterToolStripMenuItem)
+                   f.DtpFr.Value = New Date(Date.Today.Year, 1, 1)
+                   f.DtpTo.Value = New Date(Date.Today.Year, 12, 31)
                    f.txtBc.Text = "HO"
                    f.CmbTyp.SelectedIndex = 1
                    f.BtnGenerate.PerformClick()
                    Dim t = CType(f.RptView.DataSource, DataTable)
-                   Dim r = t.Select("s_grno = 'PR2G1'")
+                   Dim r = t.Select("s_grno = '" & grn & "'")
                    Assert.Equal(1, r.Length)
-                   Assert.Empty(t.Select("s_grno = 'PR2G2'"))
-                   Assert.Equal("BETA SUPPLIERS", CStr(r(0)("s_sunm")))
-                   Assert.Equal(95.0, CDbl(r(0)("s_net")))
+                   Assert.Equal("PR2 GRN SUPPLIER", CStr(r(0)("s_sunm")))
+                   Assert.Equal(40.0, CDbl(r(0)("s_net")))
                    f.RptView.CurrentCell = f.RptView.Rows(t.Rows.IndexOf(r(0))).Cells("s_grno")
                    T2.Call_(f, "Load_ItemDetails")
-                   Dim d = CType(f.DgvItem.DataSource, DataTable)
-                   Assert.Equal(1, d.Rows.Count)
-                   Assert.Equal("PR2P1", CStr(d.Rows(0)("s_code")))
-                   Assert.Equal(100.0, CDbl(d.Rows(0)("s_amt")))
+                   Dim d2 = CType(f.DgvItem.DataSource, DataTable)
+                   Assert.Equal(1, d2.Rows.Count)
+                   Assert.Equal("PR2P0", CStr(d2.Rows(0)("s_code")))
+                   Assert.Equal(5.0, CDbl(d2.Rows(0)("s_qty")))
+                   f.CmbTyp.SelectedIndex = 2
+                   f.BtnGenerate.PerformClick()
+                   Assert.Empty(CType(f.RptView.DataSource, DataTable).Select("s_grno = '" & grn & "'"))
                    f.Close()
                End Sub)
     End Sub
@@ -232,9 +259,9 @@ Public Class PurchaseReportTests
 
     <Fact>
     Public Sub Pending_transfer_to_update_leaves_out_the_transfers_taken_in()
-        Sql("delete from trcthead where trh_vn = 9699; delete from tfrhead where sh_no in ('PR2T1', 'PR2T2'); " &
+        Sql("delete from rcthead where rh_grn = 'PR2G7'; delete from tfrhead where sh_no in ('PR2T1', 'PR2T2'); " &
             "insert into tfrhead (sh_no, sh_brcod, sh_dt, sh_cucod, sh_amt) values ('PR2T1', 'HO', '2026-02-20', 'B2', 120), ('PR2T2', 'HO', '2026-02-21', 'B2', 80); " &
-            "insert into trcthead (trh_vn, trh_brcod, trh_dt, trh_importid, trh_importtype) select 9699, 'B2', '2026-02-22', sh_id, 1 from tfrhead where sh_no = 'PR2T2'")
+            "insert into rcthead (rh_grn, rh_brcod, rh_dt, rh_rn, rh_sup, rh_typ) select 'PR2G7', 'B2', '2026-02-22', 'PR2T2', br_accod, 1 from brmas where br_cod = 'HO'")
         Ui.Run(Sub()
                    Dim m = T2.Admin()
                    m.PendingTransferToUpdateToolStripMenuItem.PerformClick()
