@@ -321,6 +321,39 @@ Partial Public Class DBService
             "and (@opt = 0 or (@opt = 1 and h.bi_flg <> 'A') or (@opt = 2 and h.bi_flg = 'A')) order by h.bi_dt, h.bi_vno, d.bi_sno",
             "f", StmDate(DTF), "t", StmDate(Dtto).AddDays(1), "bc", UCase(Trim(Brcod)), "opt", Opt)
     End Function
+
+    ''' <summary>
+    ''' The consolidated PO (PoAnalysis): for the products of company Code (Opt 0, the list's one
+    ''' entry, Companywise; "" every company), their sales (saldet) in branch Brcod ("" every branch)
+    ''' from Dtf to Dtt (sq) and in the current month (CDTF to CDTT), the last month, the month before
+    ''' and the last 3, 6 and 12 months, their stock (stomas) and their quantity on pending purchase
+    ''' orders (lpohead, lpodet), in packs; qty is what to order to cover into days at the period's
+    ''' daily sales (over range days) beyond the stock and the pending orders. All 0 lists only the
+    ''' products sold in the period.
+    ''' </summary>
+    Public Function fvRPTPOANALYSIS(ByVal sc As String, ByVal Dtf As String, ByVal Brcod As String, ByVal Dtt As String, ByVal range As Integer, ByVal into As Double, ByVal All As Integer, ByVal DTF1 As String, ByVal DTT1 As String, ByVal DTF2 As String, ByVal DTT2 As String, ByVal CDTF As String, ByVal CDTT As String, ByVal DTF3 As String, ByVal DTT3 As String, ByVal DTF6 As String, ByVal DTT6 As String, ByVal DTF12 As String, ByVal DTT12 As String, ByVal Opt As Integer, ByVal Code As String) As DataSet
+        Dim W As New List(Of Object)
+        Dim Cols As New List(Of String)
+        For Each P As String() In {New String() {"sq", Dtf, Dtt}, New String() {"cms", CDTF, CDTT}, New String() {"lms1", DTF1, DTT1}, New String() {"lms2", DTF2, DTT2},
+                                   New String() {"lms3", DTF3, DTT3}, New String() {"lms6", DTF6, DTT6}, New String() {"lms12", DTF12, DTT12}}
+            Cols.Add("sum(case when d.sd_dt >= @" & P(0) & "f and d.sd_dt < @" & P(0) & "t then d.sd_qty else 0 end) as " & P(0))
+            W.AddRange(New Object() {P(0) & "f", StmDate(P(1)), P(0) & "t", StmDate(P(2)).AddDays(1)})
+        Next
+        W.AddRange(New Object() {"bc", UCase(Trim(Brcod)), "code", Trim(Code), "opt", Opt, "all", All, "range", Math.Max(range, 1), "into", into})
+        Return GetDataSet(sc, "select pm_cod, pm_nm, pm_un, sq, stk, po, cms, lms1, lms2, lms3, lms6, lms12, " &
+            "greatest(ceil(sq / @range * @into) - stk - po, 0) as qty from (" &
+            "select p.pm_cod, p.pm_nm, coalesce(nullif(p.pm_un, 0), 1) as pm_un, " &
+            "coalesce(s.sq, 0) / coalesce(nullif(p.pm_un, 0), 1) as sq, coalesce(s.cms, 0) / coalesce(nullif(p.pm_un, 0), 1) as cms, " &
+            "coalesce(s.lms1, 0) / coalesce(nullif(p.pm_un, 0), 1) as lms1, coalesce(s.lms2, 0) / coalesce(nullif(p.pm_un, 0), 1) as lms2, " &
+            "coalesce(s.lms3, 0) / coalesce(nullif(p.pm_un, 0), 1) as lms3, coalesce(s.lms6, 0) / coalesce(nullif(p.pm_un, 0), 1) as lms6, " &
+            "coalesce(s.lms12, 0) / coalesce(nullif(p.pm_un, 0), 1) as lms12, " &
+            "coalesce((select sum(st.st_qty) from stomas st where st.st_cod = p.pm_cod and (@bc = '' or st.st_brcod = @bc)), 0) / coalesce(nullif(p.pm_un, 0), 1) as stk, " &
+            "coalesce((select sum(l.bi_qty) from lpodet l join lpohead h on h.bi_vno = l.bi_vno where l.bi_pmcod = p.pm_cod and h.bi_flg <> 'A' " &
+            "and (@bc = '' or h.bi_brcod = @bc)), 0) as po " &
+            "from promas p left join (select d.sd_pc, " & String.Join(", ", Cols) & " from saldet d where (@bc = '' or d.sd_brcod = @bc) group by d.sd_pc) s on s.sd_pc = p.pm_cod " &
+            "where (@opt <> 0 or @code = '' or p.pm_cc = @code) and (@all = 1 or coalesce(s.sq, 0) <> 0)) x order by pm_nm",
+            W.ToArray())
+    End Function
     ''' <summary>
     ''' The adhoc pending register: the stock a sale beyond the stock added to the branch (stomas rows
     ''' whose ST_MI, the quantity sold without stock in loose units, is still above 0) dated Dtfr to

@@ -308,4 +308,36 @@ Public Class PurchaseReportTests
                    f.Close()
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub Consolidated_po_works_out_the_quantity_to_order()
+        Sql("insert into commas (cm_cod, cm_nm) values ('PR2C', 'PR2 COMPANY') on conflict do nothing; delete from saldet where sd_pc = 'PR2C1'; delete from stomas where st_cod = 'PR2C1'; " &
+            "delete from lpodet where bi_vno = 9603; delete from lpohead where bi_vno = 9603; delete from promas where pm_cod = 'PR2C1'; " &
+            "insert into promas (pm_cod, pm_nm, pm_cc, pm_un) values ('PR2C1', 'PR2 TEA', 'PR2C', 1); " &
+            "insert into saldet (sd_brcod, sd_pc, sd_dt, sd_qty, sd_no) values ('HO', 'PR2C1', '2026-10-05', 40, 'S-PR2C1'), ('HO', 'PR2C1', '2026-10-20', 20, 'S-PR2C2'), ('HO', 'PR2C1', '2026-09-10', 7, 'S-PR2C3'); " &
+            "insert into stomas (st_cod, st_brcod, st_qty, st_prt) values ('PR2C1', 'HO', 3, 5); " &
+            "insert into lpohead (bi_vno, bi_brcod, bi_dt, bi_sucod, bi_flg) values (9603, 'HO', '2026-10-21', 'S001', 'N'); " &
+            "insert into lpodet (bi_vno, bi_sno, bi_pmcod, bi_qty) values (9603, 1, 'PR2C1', 2)")
+        Ui.Run(Sub()
+                   Dim m = T2.Admin()
+                   Dim f = OpenFrom(Of PoAnalysis)(m.ConsolidatedPOToolStripMenuItem)
+                   f.DtpFr.Value = New Date(2026, 10, 1)
+                   f.DtPto.Value = New Date(2026, 10, 31)
+                   f.txtBc.Text = "HO"
+                   f.TxtInto.Text = "30"
+                   f.TxtCode.Text = "PR2C"
+                   Ui.Messages.Clear()
+                   f.BtnOk.PerformClick()
+                   Ui.Until(Function() f.DgvPo.DataSource IsNot Nothing OrElse Ui.LastMessage() IsNot Nothing)
+                   Assert.True(Ui.LastMessage() Is Nothing, String.Join(" | ", Ui.Messages))
+                   Dim t = CType(f.DgvPo.DataSource, DataTable)
+                   Assert.Equal(1, t.Rows.Count)
+                   Assert.Equal(60.0, CDbl(t.Rows(0)("sq")))
+                   Assert.Equal(7.0, CDbl(t.Rows(0)("lms1")))
+                   Assert.Equal(3.0, CDbl(t.Rows(0)("stk")))
+                   Assert.Equal(2.0, CDbl(t.Rows(0)("po")))
+                   Assert.Equal(55.0, CDbl(t.Rows(0)("qty")))
+                   f.Close()
+               End Sub)
+    End Sub
 End Class

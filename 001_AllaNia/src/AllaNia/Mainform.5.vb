@@ -666,5 +666,11 @@ Partial Public Class Mainform
         p.Show()
     End Sub
 
+    Private Sub ConsolidatedPOToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ConsolidatedPOToolStripMenuItem.Click
+        Dim frm1 As PoAnalysis = New PoAnalysis()
+        frm1.MdiParent = Me
+        frm1.Show()
+    End Sub
+
 End Class
 End Namespace

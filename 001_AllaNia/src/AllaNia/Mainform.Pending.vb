@@ -279,13 +279,6 @@ Partial Public Class Mainform
         frmGS.Show()
     End Sub
 
-    ' from Mainform.5.vb: PoAnalysis
-    Private Sub ConsolidatedPOToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ConsolidatedPOToolStripMenuItem.Click
-        Dim frm1 As PoAnalysis = New PoAnalysis()
-        frm1.MdiParent = Me
-        frm1.Show()
-    End Sub
-
     ' from Mainform.5.vb: Backup
     Private Sub BackupToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BackupToolStripMenuItem.Click
         Dim frm1 As New Backup

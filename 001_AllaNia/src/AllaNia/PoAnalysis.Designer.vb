@@ -1,0 +1,248 @@
+Namespace allaNia
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class PoAnalysis
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.DbService1 = New allaNia.DBService.DBService()
+        Me.DgvPo = New System.Windows.Forms.DataGridView()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.DtpFr = New System.Windows.Forms.DateTimePicker()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.DtPto = New System.Windows.Forms.DateTimePicker()
+        Me.lblbr = New System.Windows.Forms.Label()
+        Me.txtBc = New System.Windows.Forms.TextBox()
+        Me.LblBc = New System.Windows.Forms.Label()
+        Me.Label3 = New System.Windows.Forms.Label()
+        Me.TxtInto = New System.Windows.Forms.TextBox()
+        Me.Label4 = New System.Windows.Forms.Label()
+        Me.TxtCode = New System.Windows.Forms.TextBox()
+        Me.ChkPro = New System.Windows.Forms.CheckBox()
+        Me.ChkAll = New System.Windows.Forms.CheckBox()
+        Me.BtnOk = New System.Windows.Forms.Button()
+        Me.BtnClose = New System.Windows.Forms.Button()
+        CType(Me.DgvPo, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'DbService1
+        '
+        Me.DbService1.Url = "http://localhost:64461/WebService.asmx"
+        Me.DbService1.UseDefaultCredentials = True
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.Location = New System.Drawing.Point(12, 16)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(30, 13)
+        Me.Label1.TabIndex = 20
+        Me.Label1.Text = "From"
+        '
+        'DtpFr
+        '
+        Me.DtpFr.CustomFormat = "dd/MM/yyyy"
+        Me.DtpFr.Format = System.Windows.Forms.DateTimePickerFormat.Custom
+        Me.DtpFr.Location = New System.Drawing.Point(60, 13)
+        Me.DtpFr.Name = "DtpFr"
+        Me.DtpFr.Size = New System.Drawing.Size(96, 20)
+        Me.DtpFr.TabIndex = 0
+        '
+        'Label2
+        '
+        Me.Label2.AutoSize = True
+        Me.Label2.Location = New System.Drawing.Point(168, 16)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(20, 13)
+        Me.Label2.TabIndex = 21
+        Me.Label2.Text = "To"
+        '
+        'DtPto
+        '
+        Me.DtPto.CustomFormat = "dd/MM/yyyy"
+        Me.DtPto.Format = System.Windows.Forms.DateTimePickerFormat.Custom
+        Me.DtPto.Location = New System.Drawing.Point(196, 13)
+        Me.DtPto.Name = "DtPto"
+        Me.DtPto.Size = New System.Drawing.Size(96, 20)
+        Me.DtPto.TabIndex = 1
+        '
+        'lblbr
+        '
+        Me.lblbr.AutoSize = True
+        Me.lblbr.Location = New System.Drawing.Point(306, 16)
+        Me.lblbr.Name = "lblbr"
+        Me.lblbr.Size = New System.Drawing.Size(41, 13)
+        Me.lblbr.TabIndex = 22
+        Me.lblbr.Text = "Branch"
+        Me.lblbr.Visible = False
+        '
+        'txtBc
+        '
+        Me.txtBc.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.txtBc.Location = New System.Drawing.Point(353, 13)
+        Me.txtBc.Name = "txtBc"
+        Me.txtBc.Size = New System.Drawing.Size(60, 20)
+        Me.txtBc.TabIndex = 2
+        Me.txtBc.Visible = False
+        '
+        'LblBc
+        '
+        Me.LblBc.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.LblBc.Location = New System.Drawing.Point(419, 13)
+        Me.LblBc.Name = "LblBc"
+        Me.LblBc.Size = New System.Drawing.Size(180, 20)
+        Me.LblBc.TabIndex = 23
+        Me.LblBc.Visible = False
+        '
+        'Label3
+        '
+        Me.Label3.AutoSize = True
+        Me.Label3.Location = New System.Drawing.Point(12, 48)
+        Me.Label3.Name = "Label3"
+        Me.Label3.Size = New System.Drawing.Size(64, 13)
+        Me.Label3.TabIndex = 24
+        Me.Label3.Text = "Buffer Days"
+        '
+        'TxtInto
+        '
+        Me.TxtInto.Location = New System.Drawing.Point(82, 45)
+        Me.TxtInto.Name = "TxtInto"
+        Me.TxtInto.Size = New System.Drawing.Size(50, 20)
+        Me.TxtInto.TabIndex = 3
+        Me.TxtInto.Text = "30"
+        Me.TxtInto.TextAlign = System.Windows.Forms.HorizontalAlignment.Center
+        '
+        'Label4
+        '
+        Me.Label4.AutoSize = True
+        Me.Label4.Location = New System.Drawing.Point(250, 48)
+        Me.Label4.Name = "Label4"
+        Me.Label4.Size = New System.Drawing.Size(51, 13)
+        Me.Label4.TabIndex = 25
+        Me.Label4.Text = "Company"
+        '
+        'TxtCode
+        '
+        Me.TxtCode.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.TxtCode.Location = New System.Drawing.Point(307, 45)
+        Me.TxtCode.Name = "TxtCode"
+        Me.TxtCode.Size = New System.Drawing.Size(80, 20)
+        Me.TxtCode.TabIndex = 5
+        '
+        'ChkPro
+        '
+        Me.ChkPro.AutoSize = True
+        Me.ChkPro.Location = New System.Drawing.Point(400, 47)
+        Me.ChkPro.Name = "ChkPro"
+        Me.ChkPro.Size = New System.Drawing.Size(84, 17)
+        Me.ChkPro.TabIndex = 6
+        Me.ChkPro.Text = "All Products"
+        Me.ChkPro.UseVisualStyleBackColor = True
+        '
+        'ChkAll
+        '
+        Me.ChkAll.AutoSize = True
+        Me.ChkAll.Location = New System.Drawing.Point(140, 47)
+        Me.ChkAll.Name = "ChkAll"
+        Me.ChkAll.Size = New System.Drawing.Size(85, 17)
+        Me.ChkAll.TabIndex = 4
+        Me.ChkAll.Text = "All Branches"
+        Me.ChkAll.UseVisualStyleBackColor = True
+        '
+        'BtnOk
+        '
+        Me.BtnOk.Location = New System.Drawing.Point(620, 10)
+        Me.BtnOk.Name = "BtnOk"
+        Me.BtnOk.Size = New System.Drawing.Size(75, 25)
+        Me.BtnOk.TabIndex = 7
+        Me.BtnOk.Text = "&Show"
+        Me.BtnOk.UseVisualStyleBackColor = True
+        '
+        'BtnClose
+        '
+        Me.BtnClose.Location = New System.Drawing.Point(701, 10)
+        Me.BtnClose.Name = "BtnClose"
+        Me.BtnClose.Size = New System.Drawing.Size(75, 25)
+        Me.BtnClose.TabIndex = 8
+        Me.BtnClose.Text = "&Close"
+        Me.BtnClose.UseVisualStyleBackColor = True
+        '
+        'DgvPo
+        '
+        Me.DgvPo.AllowUserToAddRows = False
+        Me.DgvPo.AllowUserToDeleteRows = False
+        Me.DgvPo.BackgroundColor = System.Drawing.Color.White
+        Me.DgvPo.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.DgvPo.Location = New System.Drawing.Point(12, 75)
+        Me.DgvPo.Name = "DgvPo"
+        Me.DgvPo.ReadOnly = True
+        Me.DgvPo.RowHeadersVisible = False
+        Me.DgvPo.Size = New System.Drawing.Size(905, 518)
+        Me.DgvPo.TabIndex = 9
+        '
+        'PoAnalysis
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(929, 605)
+        Me.Controls.Add(Me.DgvPo)
+        Me.Controls.Add(Me.BtnClose)
+        Me.Controls.Add(Me.ChkAll)
+        Me.Controls.Add(Me.Label3)
+        Me.Controls.Add(Me.TxtInto)
+        Me.Controls.Add(Me.Label4)
+        Me.Controls.Add(Me.TxtCode)
+        Me.Controls.Add(Me.ChkPro)
+        Me.Controls.Add(Me.BtnOk)
+        Me.Controls.Add(Me.LblBc)
+        Me.Controls.Add(Me.txtBc)
+        Me.Controls.Add(Me.lblbr)
+        Me.Controls.Add(Me.DtPto)
+        Me.Controls.Add(Me.Label2)
+        Me.Controls.Add(Me.DtpFr)
+        Me.Controls.Add(Me.Label1)
+        Me.KeyPreview = True
+        Me.Name = "PoAnalysis"
+        Me.Text = "Consolidated PO"
+        CType(Me.DgvPo, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents DbService1 As allaNia.DBService.DBService
+    Friend WithEvents DgvPo As System.Windows.Forms.DataGridView
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents DtpFr As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents DtPto As System.Windows.Forms.DateTimePicker
+    Friend WithEvents lblbr As System.Windows.Forms.Label
+    Friend WithEvents txtBc As System.Windows.Forms.TextBox
+    Friend WithEvents LblBc As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents TxtInto As System.Windows.Forms.TextBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents TxtCode As System.Windows.Forms.TextBox
+    Friend WithEvents ChkPro As System.Windows.Forms.CheckBox
+    Friend WithEvents ChkAll As System.Windows.Forms.CheckBox
+    Friend WithEvents BtnOk As System.Windows.Forms.Button
+    Friend WithEvents BtnClose As System.Windows.Forms.Button
+End Class
+End Namespace
