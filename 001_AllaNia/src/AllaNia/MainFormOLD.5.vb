@@ -375,16 +375,34 @@ Partial Public Class MainFormOLD
         new_barcode_print.Show()
     End Sub
 
-    Private Sub Adhoc_Pending_Register_Click(sender As Object, e As EventArgs) Handles Adhoc_Pending_Register.Click
-        Dim Nwadhoc As New AdhocRegNew
-        Nwadhoc.MdiParent = Me
-        Nwadhoc.Show()
+    Private Sub Productwise_Customerwise_Monthwise_Sales_Click(sender As Object, e As EventArgs) Handles Productwise_Customerwise_Monthwise_Sales.Click
+        Dim n As New ProCusMthSales()
+        n.MdiParent = Me
+        n.Show()
+    End Sub
+
+    Private Sub Month_Wise_Sales_Click(sender As Object, e As EventArgs) Handles Month_Wise_Sales.Click
+        Dim New_Month_Wise_Sales As New MthSalesNew
+        New_Month_Wise_Sales.MdiParent = Me
+        New_Month_Wise_Sales.Show()
+    End Sub
+
+    Private Sub Customer_Wise_GP_Click(sender As Object, e As EventArgs) Handles Customer_Wise_GP.Click
+        Dim new_gp_cus_frm As New GPCUS()
+        new_gp_cus_frm.MdiParent = Me
+        new_gp_cus_frm.Show()
     End Sub
 
     Private Sub Bill_Wise_Purchase_Click(sender As Object, e As EventArgs) Handles Bill_Wise_Purchase.Click
         Dim New_Billwise_purchase As New PurchaseRegBillwise()
         New_Billwise_purchase.MdiParent = Me
         New_Billwise_purchase.Show()
+    End Sub
+
+    Private Sub Adhoc_Pending_Register_Click(sender As Object, e As EventArgs) Handles Adhoc_Pending_Register.Click
+        Dim Nwadhoc As New AdhocRegNew
+        Nwadhoc.MdiParent = Me
+        Nwadhoc.Show()
     End Sub
 
 End Class

@@ -648,16 +648,28 @@ Partial Public Class Mainform
         bc.Show()
     End Sub
 
-    Private Sub PendingPurchaseOrderToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PendingPurchaseOrderToolStripMenuItem.Click
-        Dim p As New PendPuOrd
+    Private Sub DocumentNoInitilizationToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DocumentNoInitilizationToolStripMenuItem.Click
+        Dim p As New VoucherInit
         p.MdiParent = Me
         p.Show()
+    End Sub
+
+    Private Sub BackupToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BackupToolStripMenuItem.Click
+        Dim frm1 As New Backup
+        frm1.MdiParent = Me
+        frm1.Show()
     End Sub
 
     Private Sub PendingTransferToUpdateToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PendingTransferToUpdateToolStripMenuItem.Click
         Dim f As New UnUpdReg
         f.MdiParent = Me
         f.Show()
+    End Sub
+
+    Private Sub PendingPurchaseOrderToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PendingPurchaseOrderToolStripMenuItem.Click
+        Dim p As New PendPuOrd
+        p.MdiParent = Me
+        p.Show()
     End Sub
 
     Private Sub PurchaseRegisterImportToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PurchaseRegisterImportToolStripMenuItem.Click
