@@ -747,5 +747,305 @@ Partial Public Class DBService
         Return "Purchase Return " & Trim(sBillno) & " Cancelled"
     End Function
 #End Region
+#Region "Requests for proposal (RFP)"
+    ''' <summary>Writes the lines of Orddet (rows with a TRD_PC) as the RFP head Rhid's lines.</summary>
+    Private Sub RfpLines(ByVal Cn As NpgsqlConnection, ByVal Rhid As Integer, ByVal Orddet As String)
+        Run(Cn, "delete from rfpdet where rd_rhid = @id", "id", Rhid)
+        For Each R As XmlData In TableRows(Orddet)
+            If R.Text("TRD_PC") = "" Then Continue For
+            Dim Bun As Double = If(R.Num("TRD_BUN") = 0, 1, R.Num("TRD_BUN"))
+            Run(Cn, "insert into rfpdet (rd_rhid, rd_sno, rd_pmcod, rd_pmid, rd_qty, rd_bun, rd_rt, rd_rem) values (@id, @sno, @pc, @pmid, @qty, @bun, @rt, @rem)",
+                "id", Rhid, "sno", R.Int("TRD_SNO"), "pc", R.Text("TRD_PC"), "pmid", R.Num("TRD_PMID"), "qty", R.Num("TRD_QTY") * Bun, "bun", Bun,
+                "rt", R.Num("TRD_SRT"), "rem", R.Text("TRD_DES"))
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Saves a request for proposal (Ts: ClassBilling; Orddet: its lines): a new one (Billno "") is
+    ''' made once for each supplier ticked in SupDet (Sel, CODE, NAME), numbered on in the branch; an
+    ''' edited one (Billno) has its lines and head replaced, its supplier in DiagDet's CODE. Returns
+    ''' one row per request made (id, no, errmsg), id 0 with the message when nothing was made.
+    ''' </summary>
+    Public Function fsUpdateRFP(ByRef Ts As String, ByVal sCons As String, ByVal DT As String, ByVal Usr As String, ByVal Decpos As Integer, ByVal Orddet As String, ByVal SupDet As String, ByVal wusr As String, ByVal wpwd As String) As DataSet
+        Dim X As New XmlData(Ts)
+        Dim Res As New DataTable("Table")
+        Res.Columns.Add("id", GetType(Integer))
+        Res.Columns.Add("no", GetType(String))
+        Res.Columns.Add("errmsg", GetType(String))
+        Dim Ds As New DataSet
+        Ds.Tables.Add(Res)
+        Dim Br As String = X.Text("Brcod")
+        Dim Vdt As Object = PurDate(X.Text("Orderdate"))
+        Using Cn As NpgsqlConnection = Connect(sCons)
+            Using Tx As NpgsqlTransaction = Cn.BeginTransaction()
+                If X.Text("Billno") <> "" Then
+                    Dim Sup As String = ""
+                    Dim Diag As List(Of XmlData) = TableRows(X.Text("DiagDet"))
+                    If Diag.Count > 0 Then Sup = Diag(0).Text("CODE")
+                    Dim Id As Object = Scalar(Cn, "update rfphead set rh_vdt = @vdt, rh_sucod = @sup, rh_rc = @rc, rh_rem = @rem, rh_nar = @nar, rh_usr = @usr " &
+                        "where rh_no = @no and rh_brcod = @br and rh_flg <> '*' returning rh_id", "vdt", Vdt, "sup", Sup, "rc", X.Text("Rc"), "rem", X.Text("Remark"),
+                        "nar", X.Text("Nar"), "usr", Usr, "no", X.Text("Billno"), "br", Br)
+                    If Id Is Nothing Then
+                        Res.Rows.Add(0, "", "RFP " & X.Text("Billno") & " not found")
+                        Return Ds
+                    End If
+                    RfpLines(Cn, CInt(Id), Orddet)
+                    Res.Rows.Add(CInt(Id), X.Text("Billno"), "")
+                Else
+                    For Each S As XmlData In TableRows(SupDet)
+                        If S.Text("CODE") = "" OrElse LCase(S.Text("Sel")) <> "true" Then Continue For
+                        Dim No As String = CStr(Scalar(Cn, "select (coalesce(max(rh_no::text::numeric), 0) + 1)::text from rfphead where rh_brcod = @br and rh_no ~ '^[0-9]{1,18}$'", "br", Br))
+                        Dim Id As Integer = CInt(Scalar(Cn, "insert into rfphead (rh_no, rh_brcod, rh_dt, rh_vdt, rh_sucod, rh_rc, rh_rem, rh_nar, rh_usr) values " &
+                            "(@no, @br, now()::date, @vdt, @sup, @rc, @rem, @nar, @usr) returning rh_id", "no", No, "br", Br, "vdt", Vdt, "sup", S.Text("CODE"),
+                            "rc", X.Text("Rc"), "rem", X.Text("Remark"), "nar", X.Text("Nar"), "usr", Usr))
+                        RfpLines(Cn, Id, Orddet)
+                        Res.Rows.Add(Id, No, "")
+                    Next
+                    If Res.Rows.Count = 0 Then
+                        Res.Rows.Add(0, "", "No supplier selected")
+                        Return Ds
+                    End If
+                End If
+                Tx.Commit()
+            End Using
+        End Using
+        Return Ds
+    End Function
+
+    ''' <summary>The branch's request for proposal Billno: one row per line (RD_), each with its head (RH_), supplier and product names.</summary>
+    Public Function fvRptRFP(ByVal sConnStr As String, ByVal Billno As String, ByVal Brcod As String, ByVal wusr As String, ByVal wpwd As String) As DataSet
+        Return GetDataSet(StockCon(sConnStr), "select h.rh_id as ""RH_ID"", h.rh_no as ""RH_NO"", h.rh_dt as ""RH_DT"", h.rh_vdt as ""RH_VDT"", h.rh_sucod as ""RH_SUCOD"", " &
+            "a.ac_nm as ""SU_NM"", h.rh_rc as ""RH_RC"", h.rh_rem as ""RH_REM"", h.rh_flg as ""RH_FLG"", d.rd_sno as ""RD_SNO"", d.rd_pmcod as ""RD_PMCOD"", p.pm_nm as ""PM_NM"", " &
+            "d.rd_qty as ""RD_QTY"", d.rd_bun as ""RD_BUN"", d.rd_rt as ""RD_RT"", d.rd_rem as ""RD_REM"", d.rd_pmid as ""RD_PMID"" from rfphead h join rfpdet d on d.rd_rhid = h.rh_id " &
+            "left join acmas a on a.ac_cod = h.rh_sucod left join promas p on p.pm_cod = d.rd_pmcod where h.rh_no = @no and h.rh_brcod = @br order by d.rd_sno",
+            "no", Trim(Billno), "br", Trim(Brcod))
+    End Function
+
+    ''' <summary>Marks the branch's request for proposal sBillno (id DSalid) cancelled; returns the message shown.</summary>
+    Public Function fsCancelRFP(ByVal sCons As String, ByVal sBillno As String, ByVal sBrcod As String, ByVal SUser As String, ByVal DSalid As Double, ByVal sBdt As String, ByVal wusr As String, ByVal wpwd As String) As String
+        Using Cn As NpgsqlConnection = Connect(sCons)
+            If Run(Cn, "update rfphead set rh_flg = '*', rh_usr = @usr where rh_id = @id and rh_no = @no and rh_brcod = @br and rh_flg <> '*'",
+                    "usr", SUser, "id", CInt(DSalid), "no", Trim(sBillno), "br", Trim(sBrcod)) = 0 Then Return "RFP " & Trim(sBillno) & " not found"
+        End Using
+        Return "RFP " & Trim(sBillno) & " Cancelled"
+    End Function
+#End Region
+#Region "Stock difference"
+    ''' <summary>
+    ''' The stock difference of the physical stock entries of branch Brcod posted on DT (yyyy/MM/dd):
+    ''' per product, the book stock the posting found and the stock counted, their values at cost,
+    ''' and the shortage or excess; Flg 1 marks a product whose count differs from the book.
+    ''' </summary>
+    Public Function GetDiffListPOST(ByVal C As String, ByVal DT As String, ByVal Brcod As String) As DataSet
+        Return GetDataSet(StockCon(C), "select x.""Code"", x.""Product"", x.b as ""BookStockQty"", x.b * x.r as ""BookStockValue"", x.p as ""PhyStockQty"", " &
+            "x.p * x.r as ""PhyStockValue"", greatest(x.b - x.p, 0) as ""ShortQty"", greatest(x.b - x.p, 0) * x.r as ""ShortValue"", greatest(x.p - x.b, 0) as ""ExcessQty"", " &
+            "greatest(x.p - x.b, 0) * x.r as ""ExcessValue"", case when x.b <> x.p then 1 else 0 end as ""Flg"" from (select d.sd_pc as ""Code"", min(p.pm_nm) as ""Product"", " &
+            "sum(coalesce(d.sd_bqty, 0)) as b, sum(d.sd_qty) as p, max(coalesce(d.sd_rate, 0)) as r from stkentry h join stkentrydet d on d.sd_vn = h.sh_vn and d.sd_brcod = h.sh_brcod " &
+            "left join promas p on p.pm_cod = d.sd_pc where h.sh_uflg = 'Y' and h.sh_dt::date = @dt and h.sh_brcod = @br group by d.sd_pc) x order by x.""Product""",
+            "dt", StmDate(DT).Date, "br", Trim(Brcod))
+    End Function
+#End Region
+#Region "Branch customer orders"
+    ''' <summary>The customer orders pending on branch Brcod ("" every branch), with the names of the branch that raised each (FROMBRANCH) and of the branch it is raised on (TOBRANCH).</summary>
+    Public Function fvGetBRCusOrdPending(ByVal sCons As String, ByVal Brcod As String) As DataSet
+        Return GetDataSet(sCons, "select o.oh_brcod as ""OH_BRCOD"", f.br_nm as ""FROMBRANCH"", o.oh_orderno as ""OH_ORDERNO"", o.oh_ordt as ""OH_ORDT"", " &
+            "t.br_nm as ""TOBRANCH"", o.oh_id as ""OH_ID"", o.oh_orno as ""OH_ORNO"" from cusordhead o left join brmas f on f.br_cod = o.oh_brcod " &
+            "left join brmas t on t.br_cod = o.oh_tobrcod where o.oh_flg <> 'A' and (@br = '' or o.oh_tobrcod = @br) order by o.oh_ordt, o.oh_id", "br", Trim(Brcod))
+    End Function
+#End Region
+#Region "GRN cancel"
+    ''' <summary>The branch's posted GRN DVn (not cancelled): its head with the supplier's name (su_nm).</summary>
+    Public Function fvGetGRNHEAD(ByVal sc As String, ByVal DVn As String, ByVal Brcod As String) As DataSet
+        Return GetDataSet(sc, "select h.rh_id, h.rh_grn, h.rh_brcod, h.rh_dt, h.rh_bdt, h.rh_rn, h.rh_sup, h.rh_amt, a.ac_nm as su_nm from rcthead h " &
+            "left join acmas a on a.ac_cod = h.rh_sup where h.rh_grn = @grn and h.rh_brcod = @br and h.rh_flg <> 'C'", "grn", Trim(DVn), "br", Trim(Brcod))
+    End Function
+
+    ''' <summary>
+    ''' Cancels the branch's GRN Grn (id Id): its stock batches give back what it brought in, its
+    ''' purchase voucher is removed from the ledger and it is marked cancelled (rh_flg 'C').
+    ''' Returns the message shown.
+    ''' </summary>
+    Public Function fiCancelGrn(ByVal sc As String, ByVal Grn As String, ByVal BrCode As String, ByVal Dt As String, ByVal Id As Double) As String
+        Using Cn As NpgsqlConnection = Connect(sc)
+            Using Tx As NpgsqlTransaction = Cn.BeginTransaction()
+                Dim Lvn As Object = Scalar(Cn, "select coalesce(rh_levn, 0) from rcthead where rh_id = @id and rh_grn = @grn and rh_brcod = @br and rh_flg <> 'C'",
+                    "id", CInt(Id), "grn", Trim(Grn), "br", Trim(BrCode))
+                If Lvn Is Nothing Then Return "Grn No. " & Trim(Grn) & " not found"
+                Run(Cn, "update stomas set st_qty = coalesce(st_qty, 0) - (d.rd_qty + d.rd_frq) * coalesce(nullif(d.rd_bun, 0), 1) from rctdet d " &
+                    "where d.rd_rhid = @id and stomas.st_id = d.rd_stid", "id", CInt(Id))
+                Run(Cn, "delete from ledger where le_vtyp = '04' and le_vn = @vn", "vn", CDbl(Lvn))
+                Run(Cn, "update rcthead set rh_flg = 'C' where rh_id = @id", "id", CInt(Id))
+                Tx.Commit()
+            End Using
+        End Using
+        Return "Grn No. " & Trim(Grn) & " Cancelled"
+    End Function
+#End Region
+#Region "Physical stock entry (PDT conversion)"
+    ''' <summary>The branch's next stock entry number.</summary>
+    Public Function fDGetStockEntryVou(ByVal sc As String, ByVal Brcod As String, ByVal Wsname As String, ByVal WsPwd As String) As Double
+        Using Cn As NpgsqlConnection = Connect(sc)
+            Return CDbl(Scalar(Cn, "select coalesce(max(sh_vn), 0) + 1 from stkentry where sh_brcod = @br", "br", Trim(Brcod)))
+        End Using
+    End Function
+
+    ''' <summary>
+    ''' Saves a stock entry (Ts: ClassStockEntry; Tdet: the products counted, SD_PC and SD_QTY;
+    ''' Unxml: the codes that matched no product, SU_CODE and SU_QTY) under its number, replacing what
+    ''' it held; a posted entry is kept as it is. Returns the number, 0 when nothing was written.
+    ''' </summary>
+    Public Function fbAddStockEntry(ByVal Ts As String, ByVal sc As String, ByVal Usr As String, ByVal Tdet As String, ByVal Unxml As String) As Double
+        Dim X As New XmlData(Ts)
+        Dim Vn As Integer = X.Int("Trhvn")
+        Dim Br As String = X.Text("Trhbc")
+        Using Cn As NpgsqlConnection = Connect(sc)
+            Using Tx As NpgsqlTransaction = Cn.BeginTransaction()
+                If Vn <= 0 Then Vn = CInt(Scalar(Cn, "select coalesce(max(sh_vn), 0) + 1 from stkentry where sh_brcod = @br", "br", Br))
+                Dim Flg As Object = Scalar(Cn, "select sh_uflg from stkentry where sh_vn = @vn and sh_brcod = @br", "vn", Vn, "br", Br)
+                If Flg IsNot Nothing AndAlso CStr(Flg) = "Y" Then Return 0
+                Run(Cn, "delete from stkentrydet where sd_vn = @vn and sd_brcod = @br", "vn", Vn, "br", Br)
+                Run(Cn, "delete from stkentryun where su_vn = @vn and su_brcod = @br", "vn", Vn, "br", Br)
+                Run(Cn, "delete from stkentry where sh_vn = @vn and sh_brcod = @br", "vn", Vn, "br", Br)
+                Run(Cn, "insert into stkentry (sh_vn, sh_brcod, sh_dt, sh_uflg, sh_usr) values (@vn, @br, @dt, '', @usr)",
+                    "vn", Vn, "br", Br, "dt", PurDate(X.Text("Trhbilldt")), "usr", Usr)
+                Dim Sno As Integer = 0
+                For Each R As XmlData In TableRows(Tdet)
+                    If R.Text("SD_PC") = "" Then Continue For
+                    Sno += 1
+                    Run(Cn, "insert into stkentrydet (sd_vn, sd_brcod, sd_sno, sd_pc, sd_pmid, sd_qty) select @vn, @br, @sno, pm_cod, pm_id, @qty from promas where pm_cod = @pc",
+                        "vn", Vn, "br", Br, "sno", Sno, "qty", R.Num("SD_QTY"), "pc", R.Text("SD_PC"))
+                Next
+                For Each R As XmlData In TableRows(Unxml)
+                    If R.Text("SU_CODE") = "" Then Continue For
+                    Run(Cn, "insert into stkentryun (su_vn, su_brcod, su_code, su_qty) values (@vn, @br, @code, @qty)", "vn", Vn, "br", Br, "code", R.Text("SU_CODE"), "qty", R.Num("SU_QTY"))
+                Next
+                Tx.Commit()
+            End Using
+        End Using
+        Return Vn
+    End Function
+
+    ''' <summary>The branch's stock entry DVn: its head (sh_), in RsDet the products counted and in Udet the codes that matched none.</summary>
+    Public Function fvGetStockentry(ByVal sc As String, ByVal DVn As Double, ByVal BRCOD As String, ByRef RsDet As DataSet, ByRef Udet As DataSet, ByVal Wsname As String, ByVal WsPwd As String) As DataSet
+        Using Cn As NpgsqlConnection = Connect(sc)
+            Dim P() As Object = {"vn", CInt(DVn), "br", Trim(BRCOD)}
+            RsDet = Fill(Cn, "select d.sd_sno::text as ""SD_SNO"", d.sd_pc as ""SD_PC"", p.pm_nm as ""PM_NM"", d.sd_qty::text as ""SD_QTY"" from stkentrydet d " &
+                "left join promas p on p.pm_cod = d.sd_pc where d.sd_vn = @vn and d.sd_brcod = @br order by d.sd_sno", "", P)
+            Udet = Fill(Cn, "select su_code as ""SU_CODE"", su_qty::text as ""SU_QTY"" from stkentryun where su_vn = @vn and su_brcod = @br order by su_id", "", P)
+            Return Fill(Cn, "select sh_vn, sh_brcod, sh_dt, sh_uflg from stkentry where sh_vn = @vn and sh_brcod = @br", "", P)
+        End Using
+    End Function
+
+    ''' <summary>The branch's book stock of each product of stock entry Vn (loose units) and the cost it is valued at (its latest batch's net rate, else PM_PRT).</summary>
+    Private Const StockBook As String = "select d.sd_id, d.sd_pc, d.sd_qty, coalesce((select sum(s.st_qty) from stomas s where s.st_cod = d.sd_pc and s.st_brcod = d.sd_brcod), 0) as b, " &
+        "coalesce((select s.st_nrt from stomas s where s.st_cod = d.sd_pc and s.st_brcod = d.sd_brcod order by s.st_id desc limit 1), p.pm_prt, 0) as r " &
+        "from stkentrydet d left join promas p on p.pm_cod = d.sd_pc where d.sd_vn = @vn and d.sd_brcod = @br"
+
+    ''' <summary>The stock entry Vn's count against the book stock before it is posted, in Difflist's columns.</summary>
+    Public Function GetDiffListPre(ByVal C As String, ByVal Vn As Double, ByVal Brcod As String) As DataSet
+        Return GetDataSet(C, "select x.sd_pc as ""Code"", p.pm_nm as ""Product"", x.b as ""BookStockQty"", x.b * x.r as ""BookStockValue"", x.sd_qty as ""PhyStockQty"", " &
+            "x.sd_qty * x.r as ""PhyStockValue"", greatest(x.b - x.sd_qty, 0) as ""ShortQty"", greatest(x.b - x.sd_qty, 0) * x.r as ""ShortValue"", " &
+            "greatest(x.sd_qty - x.b, 0) as ""ExcessQty"", greatest(x.sd_qty - x.b, 0) * x.r as ""ExcessValue"" from (" & StockBook & ") x " &
+            "left join promas p on p.pm_cod = x.sd_pc order by p.pm_nm", "vn", CInt(Vn), "br", Trim(Brcod))
+    End Function
+
+    ''' <summary>
+    ''' Posts the saved stock entry (Ts: ClassStockEntry, Trhvn and Trhbc): each product's stock in the
+    ''' branch is set to its count, the difference going to its latest batch (a new batch when it has
+    ''' none); the book stock and cost found are kept on the line for the difference list. Returns
+    ''' the message shown.
+    ''' </summary>
+    Public Function fsUpdateStockentry(ByVal Ts As String, ByVal sc As String, ByVal Usr As String, ByVal Decpos As Integer, ByVal Dt As String) As String
+        Dim X As New XmlData(Ts)
+        Dim Vn As Integer = X.Int("Trhvn")
+        Dim Br As String = X.Text("Trhbc")
+        Using Cn As NpgsqlConnection = Connect(sc)
+            Using Tx As NpgsqlTransaction = Cn.BeginTransaction()
+                Dim Flg As Object = Scalar(Cn, "select sh_uflg from stkentry where sh_vn = @vn and sh_brcod = @br", "vn", Vn, "br", Br)
+                If Flg Is Nothing Then Return "Stock entry " & Vn & " not saved"
+                If CStr(Flg) = "Y" Then Return "Stock entry " & Vn & " already updated"
+                For Each L As DataRow In Fill(Cn, StockBook, "", New Object() {"vn", Vn, "br", Br}).Tables(0).Rows
+                    Dim Diff As Double = CDbl(L("sd_qty")) - CDbl(L("b"))
+                    Run(Cn, "update stkentrydet set sd_bqty = @b, sd_rate = @r where sd_id = @id", "b", CDbl(L("b")), "r", CDbl(L("r")), "id", L("sd_id"))
+                    If Diff = 0 Then Continue For
+                    If Run(Cn, "update stomas set st_qty = coalesce(st_qty, 0) + @q where st_id = (select st_id from stomas where st_cod = @pc and st_brcod = @br order by st_id desc limit 1)",
+                            "q", Diff, "pc", L("sd_pc"), "br", Br) = 0 Then
+                        Run(Cn, "insert into stomas (st_cod, st_pmid, st_brcod, st_brid, st_qty, st_un, st_prt, st_nrt, st_srt, st_mrp, st_dt, st_vn, st_tc) " &
+                            "select pm_cod, pm_id, @br, (select br_id from brmas where br_cod = @br), @q, pm_un, pm_prt, pm_prt, pm_srt, pm_mrp, @dt, @vn, 'SE' from promas where pm_cod = @pc",
+                            "br", Br, "q", Diff, "dt", StmDate(Dt), "vn", CStr(Vn), "pc", L("sd_pc"))
+                    End If
+                Next
+                Run(Cn, "update stkentry set sh_uflg = 'Y', sh_usr = @usr where sh_vn = @vn and sh_brcod = @br", "usr", Usr, "vn", Vn, "br", Br)
+                Tx.Commit()
+            End Using
+        End Using
+        Return "Stock Updated"
+    End Function
+#End Region
+#Region "Pack change"
+    ''' <summary>
+    ''' Gives product pmcod the pack newpack (PM_UN). With chkstock its stock in branch Brcod (ST_QTY,
+    ''' loose units) keeps the number of packs it held; with chkrate its rates a pack (the product's
+    ''' and its batches' in the branch) keep their rate a unit. Returns the new pack, 0 when the
+    ''' product is not found.
+    ''' </summary>
+    Public Function fDUpdpackchange(ByVal Brcod As String, ByVal s As String, ByVal sUser As String, ByVal pmcod As String, ByVal newpack As Double, ByVal chkstock As Integer, ByVal chkrate As Integer) As Double
+        If newpack <= 0 Then Return 0
+        Using Cn As NpgsqlConnection = Connect(s)
+            Using Tx As NpgsqlTransaction = Cn.BeginTransaction()
+                Dim Old As Object = Scalar(Cn, "select coalesce(nullif(pm_un, 0), 1) from promas where pm_cod = @pc", "pc", Trim(pmcod))
+                If Old Is Nothing Then Return 0
+                Dim Ratio As Double = newpack / CDbl(Old)
+                Run(Cn, "update promas set pm_un = @un where pm_cod = @pc", "un", newpack, "pc", Trim(pmcod))
+                If chkstock <> 0 Then Run(Cn, "update stomas set st_qty = coalesce(st_qty, 0) * @k where st_cod = @pc and st_brcod = @br", "k", Ratio, "pc", Trim(pmcod), "br", Trim(Brcod))
+                If chkrate <> 0 Then
+                    Run(Cn, "update promas set pm_prt = pm_prt * @k, pm_nrt = pm_nrt * @k, pm_srt = pm_srt * @k, pm_mrp = pm_mrp * @k where pm_cod = @pc", "k", Ratio, "pc", Trim(pmcod))
+                    Run(Cn, "update stomas set st_prt = st_prt * @k, st_srt = st_srt * @k, st_mrp = st_mrp * @k where st_cod = @pc and st_brcod = @br", "k", Ratio, "pc", Trim(pmcod), "br", Trim(Brcod))
+                End If
+                Run(Cn, "update stomas set st_un = @un where st_cod = @pc and st_brcod = @br", "un", newpack, "pc", Trim(pmcod), "br", Trim(Brcod))
+                Tx.Commit()
+            End Using
+        End Using
+        Return newpack
+    End Function
+#End Region
+#Region "Minus adjustment"
+    ''' <summary>The branch's stock batches below zero: Code, Product, Stid, Qty (the batch's) and Stock (the product's in the branch).</summary>
+    Public Function fvGetMINUS(ByVal sCons As String, ByVal BRCOD As String) As DataSet
+        Return GetDataSet(sCons, "select s.st_cod as ""Code"", p.pm_nm as ""Product"", s.st_id as ""Stid"", s.st_qty as ""Qty"", " &
+            "(select sum(t.st_qty) from stomas t where t.st_cod = s.st_cod and t.st_brcod = s.st_brcod) as ""Stock"" from stomas s " &
+            "left join promas p on p.pm_cod = s.st_cod where s.st_brcod = @br and s.st_qty < 0 order by p.pm_nm, s.st_id", "br", Trim(BRCOD))
+    End Function
+
+    ''' <summary>
+    ''' Takes each batch of XS (rows with Stid) that is below zero back towards zero out of the
+    ''' product's other batches in branch Brcod that have stock, the oldest first; the product's stock
+    ''' in the branch stays as it was. Returns the message shown.
+    ''' </summary>
+    Public Function Updminus(ByVal Brcod As String, ByVal ss As String, ByVal sUser As String, ByVal XS As String, ByVal DT As Date) As String
+        Dim N As Integer = 0
+        Using Cn As NpgsqlConnection = Connect(ss)
+            Using Tx As NpgsqlTransaction = Cn.BeginTransaction()
+                For Each R As XmlData In TableRows(XS)
+                    Dim Neg As DataTable = Fill(Cn, "select st_id, st_cod, st_qty from stomas where st_id = @id and st_brcod = @br and st_qty < 0", "",
+                        New Object() {"id", R.Int("Stid"), "br", Trim(Brcod)}).Tables(0)
+                    If Neg.Rows.Count = 0 Then Continue For
+                    Dim Need As Double = -CDbl(Neg.Rows(0)("st_qty"))
+                    For Each P As DataRow In Fill(Cn, "select st_id, st_qty from stomas where st_cod = @pc and st_brcod = @br and st_qty > 0 order by st_id", "",
+                            New Object() {"pc", Neg.Rows(0)("st_cod"), "br", Trim(Brcod)}).Tables(0).Rows
+                        If Need <= 0 Then Exit For
+                        Dim Take As Double = Math.Min(Need, CDbl(P("st_qty")))
+                        Run(Cn, "update stomas set st_qty = st_qty - @q where st_id = @id", "q", Take, "id", P("st_id"))
+                        Run(Cn, "update stomas set st_qty = st_qty + @q where st_id = @id", "q", Take, "id", Neg.Rows(0)("st_id"))
+                        Need -= Take
+                    Next
+                    N += 1
+                Next
+                Tx.Commit()
+            End Using
+        End Using
+        Return N & " Batches Adjusted"
+    End Function
+#End Region
 End Class
 End Namespace

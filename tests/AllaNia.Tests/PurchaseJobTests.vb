@@ -162,4 +162,259 @@ Public Class PurchaseJobTests
                    f.Close()
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub A_request_for_proposal_is_made_for_each_supplier_ticked()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Seed()
+                   Dim f = OpenFrom(Of RFP)(m.ReToolStripMenuItem)
+                   f.TxtRc.Text = "R01"
+                   f.KtFlex1.Row = 1
+                   f.KtFlex1.Col = 1
+                   f.KtFlex1.set_TextMatrix(1, 1, "PS2P1")
+                   Call_(f, "KtFlex1_KtValidate", f, EventArgs.Empty)
+                   f.KtFlex1.Col = 3
+                   f.KtFlex1.set_TextMatrix(1, 3, "4")
+                   Call_(f, "KtFlex1_KtValidate", f, EventArgs.Empty)
+                   f.BtnPrint.PerformClick()
+                   Dim sup = f.ListCom.Items.Cast(Of ListViewItem)().First(Function(i) i.SubItems(1).Text = "PS2SUP")
+                   sup.Checked = True
+                   Dim made = CInt(Scalar("select count(*) from rfphead where rh_sucod = 'PS2SUP'"))
+                   Ui.AnswerYes = True
+                   Try
+                       f.BtnSupOk.PerformClick()
+                   Finally
+                       Ui.AnswerYes = False
+                   End Try
+                   Assert.Equal(made + 1, CInt(Scalar("select count(*) from rfphead where rh_sucod = 'PS2SUP'")))
+                   Assert.Equal("4", Scalar("select d.rd_qty from rfphead h join rfpdet d on d.rd_rhid = h.rh_id where h.rh_sucod = 'PS2SUP' and d.rd_pmcod = 'PS2P1' order by h.rh_id desc"))
+                   ' The request is shown in the report viewer.
+                   Ui.Until(Function() Ui.Open(Of Rpt_Viewer)() IsNot Nothing)
+                   Ui.Open(Of Rpt_Viewer)().Close()
+                   f.AutoValidate = AutoValidate.Disable
+                   f.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub The_stock_difference_list_shows_a_posted_counts_shortage()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Dim Srv As New DBService.DBService With {.Url = m_URL}
+                   For Each s In {"insert into promas (pm_cod, pm_nm, pm_un) select 'PS2P3', 'PS2 TOWEL', 1 where not exists (select 1 from promas where pm_cod = 'PS2P3')",
+                                  "delete from stkentrydet where sd_vn = 9201 and sd_brcod = 'HO'", "delete from stkentry where sh_vn = 9201 and sh_brcod = 'HO'",
+                                  "insert into stkentry (sh_vn, sh_brcod, sh_dt, sh_uflg) values (9201, 'HO', '2026-11-05', 'Y')",
+                                  "insert into stkentrydet (sd_vn, sd_brcod, sd_sno, sd_pc, sd_qty, sd_bqty, sd_rate) values (9201, 'HO', 1, 'PS2P3', 7, 10, 5)"}
+                       Assert.True(Srv.fbUPDAquery(m_Constring, s, "", ""), s)
+                   Next
+                   Dim f = OpenFrom(Of Difflist)(m.StockDifferenceListToolStripMenuItem)
+                   f.DtpFr.Value = New Date(2026, 11, 5)
+                   f.txtBc.Text = "HO"
+                   f.BtnOk.PerformClick()
+                   Dim t = CType(GridSource(f), DataTable)
+                   Dim r = t.Select("Code = 'PS2P3'").Single()
+                   Assert.Equal(3.0, CDbl(r("ShortQty")))
+                   Assert.Equal(15.0, CDbl(r("ShortValue")))
+                   Assert.Equal(0.0, CDbl(r("ExcessQty")))
+                   f.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Branch_request_lists_the_customer_orders_pending()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Dim Srv As New DBService.DBService With {.Url = m_URL}
+                   Dim s = "insert into cusordhead (oh_orno, oh_orderno, oh_brcod, oh_tobrcod, oh_ordt) select 9301, 'PS2-ORD', 'HO', 'HO', '2026-11-06' where not exists (select 1 from cusordhead where oh_orderno = 'PS2-ORD')"
+                   Assert.True(Srv.fbUPDAquery(m_Constring, s, "", ""), s)
+                   ' Branch Request's menu handler, as Mainform has it.
+                   Handler(m, "BranchRequestToolStripMenuItem_Click", m, EventArgs.Empty)
+                   Ui.Until(Function() Ui.Open(Of DownloadOrder)() IsNot Nothing)
+                   Dim f = Ui.Open(Of DownloadOrder)()
+                   Dim r = CType(f.DgvPend.DataSource, DataTable).Select("OrderNo = 'PS2-ORD'").Single()
+                   Assert.Equal("06/11/2026", CStr(r("Date")))
+                   Assert.Equal("9301", CStr(r("vouno")))
+                   Assert.Equal(Scalar("select br_nm from brmas where br_cod = 'HO'"), CStr(r("Branch")))
+                   f.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub An_indent_is_mailed_to_its_supplier_through_the_mail_host()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Seed()
+                   Dim Srv As New DBService.DBService With {.Url = m_URL}
+                   For Each s In {"update acaddress set ad_mail = 'buyer@ps2.test' where ad_acid = (select ac_id from acmas where ac_cod = 'PS2SUP')",
+                                  "delete from brindentdet where bi_vno = 9401 and bi_brcod = 'HO'", "delete from brindent where bi_vno = 9401 and bi_brcod = 'HO'",
+                                  "insert into brindent (bi_vno, bi_brcod, bi_dt, bi_sucod, bi_flg) values (9401, 'HO', '2026-11-07', 'PS2SUP', 'N')",
+                                  "insert into brindentdet (bi_vno, bi_brcod, bi_sno, bi_pmcod, bi_qty, bi_rt) values (9401, 'HO', 1, 'PS2P1', 12, 8)"}
+                       Assert.True(Srv.fbUPDAquery(m_Constring, s, "", ""), s)
+                   Next
+                   Dim f = OpenFrom(Of Indent)(m.BranchIndentToolStripMenuItem)
+                   ' The indent is opened from the pending list.
+                   f.DgvPend.CurrentCell = f.DgvPend.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("VouNo").Value) = "9401").Cells("VouNo")
+                   Handler(f, "DgvPend_CellDoubleClick", f.DgvPend, Nothing)
+                   f.cmbList.SelectedIndex = 1
+                   f.TxtCode.Text = "PS2SUP"
+                   Validate(f, "TxtCode_Validating")
+                   ' The mail folder beside the program, where the indent is exported for mailing, and the
+                   ' account the program sends from (Module1's m_Gmailac), as an installation has them.
+                   IO.Directory.CreateDirectory(IO.Path.Combine(Application.StartupPath, "mail"))
+                   m_Gmailac = "store@ps2.test"
+                   Dim box = If(Environment.GetEnvironmentVariable("ALLANIA_MAILDIR"), "/tmp/allania-mail")
+                   Dim before = If(IO.Directory.Exists(box), IO.Directory.GetFiles(box, "*.eml").Length, 0)
+                   Dim t As New System.Windows.Forms.Timer With {.Interval = 200}
+                   AddHandler t.Tick, Sub()
+                                          Dim d = Ui.Open(Of Mail_Frm)()
+                                          If d Is Nothing OrElse Not d.Visible Then Exit Sub
+                                          t.Stop()
+                                          d.CmdSend.PerformClick()
+                                      End Sub
+                   t.Start()
+                   f.CmdSend.PerformClick()
+                   Ui.Until(Function() IO.Directory.GetFiles(box, "*.eml").Length > before, 30)
+                   Dim mail = IO.File.ReadAllText(IO.Directory.GetFiles(box, "*.eml").OrderBy(Function(x) IO.File.GetLastWriteTime(x)).Last())
+                   Assert.Contains("To: buyer@ps2.test", mail)
+                   Assert.Contains("Subject: INDENT", mail)
+                   Assert.Contains("Order9401.pdf", mail)
+                   f.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub A_cancelled_GRN_takes_its_stock_and_purchase_voucher_back()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Seed()
+                   Dim g = GrnOf(m, "PS2-" & (Date.Now.Ticks Mod 100000000), 4)
+                   Ui.AnswerYes = True
+                   Try
+                       g.BtnUpdate.PerformClick()
+                   Finally
+                       Ui.AnswerYes = False
+                   End Try
+                   Dim grn = g.LblGrn.Text
+                   g.Close()
+                   Dim lvn = Scalar("select rh_levn from rcthead where rh_grn = '" & grn & "' and rh_brcod = 'HO'")
+                   Dim f = OpenFrom(Of GRNCancel)(m.GrnCancel)
+                   f.txtBranch.Text = "HO"
+                   f.TxtGrn.Text = grn
+                   Validate(f, "TxtGrn_Validating")
+                   Assert.Equal("PS2 SUPPLIER", f.LblSupplier.Text)
+                   Ui.AnswerYes = True
+                   Try
+                       f.BtnCancelGrn.PerformClick()
+                   Finally
+                       Ui.AnswerYes = False
+                   End Try
+                   Assert.Equal("Grn No. " & grn & " Cancelled", Ui.LastMessage())
+                   Assert.Equal("0", Scalar("select st_qty from stomas where st_cod = 'PS2P1' and st_vn = '" & grn & "' and st_brcod = 'HO'"))
+                   Assert.Equal("0", Scalar("select count(*) from ledger where le_vtyp = '04' and le_vn = " & lvn))
+                   ' A cancelled GRN is no longer found.
+                   f.TxtGrn.Text = grn
+                   Assert.True(Validate(f, "TxtGrn_Validating"))
+                   Assert.Equal("Invalid Grn No.", Ui.LastMessage())
+                   f.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub A_PDT_count_sets_the_branchs_stock_and_keeps_the_codes_not_found()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Dim Srv As New DBService.DBService With {.Url = m_URL}
+                   For Each s In {"insert into promas (pm_cod, pm_nm, pm_un, pm_prt) select 'PS2P4', 'PS2 BRUSH', 1, 4 where not exists (select 1 from promas where pm_cod = 'PS2P4')",
+                                  "delete from stomas where st_cod = 'PS2P4'",
+                                  "insert into stomas (st_cod, st_pmid, st_brcod, st_qty, st_nrt) select 'PS2P4', pm_id, 'HO', 10, 4 from promas where pm_cod = 'PS2P4'"}
+                       Assert.True(Srv.fbUPDAquery(m_Constring, s, "", ""), s)
+                   Next
+                   Dim f = OpenFrom(Of StockEntry)(m.PDTConversionToolStripMenuItem)
+                   Dim vn = f.txtVouNo.Text
+                   Dim t As New System.Windows.Forms.Timer With {.Interval = 200}
+                   AddHandler t.Tick, Sub()
+                                          Dim d = Ui.Open(Of DataLoader)()
+                                          If d Is Nothing OrElse Not d.Visible Then Exit Sub
+                                          t.Stop()
+                                          Clipboard.SetText("PS2P4" & vbTab & "5" & vbCrLf & "PS2-NOSUCH" & vbTab & "2" & vbCrLf & "PS2P4" & vbTab & "1" & vbCrLf)
+                                          d.BtnPaste.PerformClick()
+                                          d.BtnOk.PerformClick()
+                                      End Sub
+                   t.Start()
+                   f.BtnLoad.PerformClick()
+                   Assert.Equal(1, f.DgvUn.Rows.Count)
+                   Ui.AnswerYes = True
+                   Try
+                       f.BtnUpdate.PerformClick()
+                   Finally
+                       Ui.AnswerYes = False
+                   End Try
+                   Assert.Equal("Stock Updated", Ui.LastMessage())
+                   Assert.Equal("6", Scalar("select sum(st_qty) from stomas where st_cod = 'PS2P4' and st_brcod = 'HO'"))
+                   Assert.Equal("10", Scalar("select sd_bqty from stkentrydet where sd_vn = " & vn & " and sd_brcod = 'HO' and sd_pc = 'PS2P4'"))
+                   Assert.Equal("PS2-NOSUCH", Scalar("select su_code from stkentryun where su_vn = " & vn & " and su_brcod = 'HO'"))
+                   f.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub A_pack_change_gives_the_product_its_new_pack_and_rates()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Dim Srv As New DBService.DBService With {.Url = m_URL}
+                   For Each s In {"delete from stomas where st_cod = 'PS2P5'", "delete from promas where pm_cod = 'PS2P5'",
+                                  "insert into promas (pm_cod, pm_nm, pm_un, pm_prt, pm_srt) values ('PS2P5', 'PS2 SOAP BAR', 1, 5, 6)",
+                                  "insert into stomas (st_cod, st_pmid, st_brcod, st_qty, st_prt, st_un) select 'PS2P5', pm_id, 'HO', 24, 5, 1 from promas where pm_cod = 'PS2P5'"}
+                       Assert.True(Srv.fbUPDAquery(m_Constring, s, "", ""), s)
+                   Next
+                   Dim f = OpenFrom(Of PackChange)(m.PackChangeToolStripMenuItem)
+                   f.txtBranch.Text = "HO"
+                   f.TxtPc.Text = "PS2P5"
+                   Validate(f, "TxtPc_Validating")
+                   Assert.Equal("PS2 SOAP BAR", f.LblProduct.Text)
+                   f.TxtNewPack.Text = "12"
+                   f.ChkRate.Checked = True
+                   Ui.AnswerYes = True
+                   Try
+                       f.BtnUpdate.PerformClick()
+                   Finally
+                       Ui.AnswerYes = False
+                   End Try
+                   Assert.Equal("12", f.LblPack.Text)
+                   Assert.Equal("60", Scalar("select pm_prt from promas where pm_cod = 'PS2P5'"))
+                   Assert.Equal("60", Scalar("select st_prt from stomas where st_cod = 'PS2P5'"))
+                   Assert.Equal("24", Scalar("select st_qty from stomas where st_cod = 'PS2P5'"))
+                   f.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub A_minus_batch_is_made_up_from_the_products_batches_in_stock()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Dim Srv As New DBService.DBService With {.Url = m_URL}
+                   For Each s In {"delete from stomas where st_cod = 'PS2P6'", "insert into promas (pm_cod, pm_nm, pm_un) select 'PS2P6', 'PS2 COMB', 1 where not exists (select 1 from promas where pm_cod = 'PS2P6')",
+                                  "insert into stomas (st_cod, st_pmid, st_brcod, st_qty, st_rn) select 'PS2P6', pm_id, 'HO', q, r from promas, (values (8.0, 'PS2-A'), (-3.0, 'PS2-B')) v(q, r) where pm_cod = 'PS2P6'"}
+                       Assert.True(Srv.fbUPDAquery(m_Constring, s, "", ""), s)
+                   Next
+                   Dim f = OpenFrom(Of Minus)(m.MinusAdjustmentToolStripMenuItem)
+                   f.txtBranch.Text = "HO"
+                   Validate(f, "txtBranch_Validating")
+                   Dim row = f.DgvMinus.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells("Code").Value) = "PS2P6")
+                   Assert.Equal(-3.0, CDbl(row.Cells("Qty").Value))
+                   Assert.Equal(5.0, CDbl(row.Cells("Stock").Value))
+                   row.Cells("Sel").Value = True
+                   Ui.AnswerYes = True
+                   Try
+                       f.BtnAdjust.PerformClick()
+                   Finally
+                       Ui.AnswerYes = False
+                   End Try
+                   Assert.Equal("0", Scalar("select st_qty from stomas where st_cod = 'PS2P6' and st_rn = 'PS2-B'"))
+                   Assert.Equal("5", Scalar("select st_qty from stomas where st_cod = 'PS2P6' and st_rn = 'PS2-A'"))
+                   Assert.DoesNotContain(f.DgvMinus.Rows.Cast(Of DataGridViewRow)(), Function(r) CStr(r.Cells("Code").Value) = "PS2P6")
+                   f.Close()
+               End Sub)
+    End Sub
 End Class

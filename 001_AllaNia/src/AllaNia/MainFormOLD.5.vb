@@ -405,5 +405,27 @@ Partial Public Class MainFormOLD
         Nwadhoc.Show()
     End Sub
 
+    Private Sub Pack_Change_Click(sender As Object, e As EventArgs) Handles Pack_Change.Click
+        Dim Newpackchangefrm As New PackChange
+        Newpackchangefrm.MdiParent = Me
+        Newpackchangefrm.Show()
+    End Sub
+
+    ''' <summary>
+    ''' The PDT conversion entry opens StockEntry. The form name does not follow the menu name, so
+    ''' search by the Handles clause when tracing it.
+    ''' </summary>
+    Private Sub PDT_Conversion_Click(sender As Object, e As EventArgs) Handles PDT_Conversion.Click
+        Dim n As New StockEntry()
+        n.MdiParent = Me
+        n.Show()
+    End Sub
+
+    Private Sub Minus_Adjustment_Click(sender As Object, e As EventArgs) Handles Minus_Adjustment.Click
+        Dim n As New Minus()
+        n.MdiParent = Me
+        n.Show()
+    End Sub
+
 End Class
 End Namespace

@@ -148,13 +148,6 @@ Partial Public Class MainFormOLD
         Newquotationreg.Show()
     End Sub
 
-    ' from MainFormOLD.5.vb: PackChange
-    Private Sub Pack_Change_Click(sender As Object, e As EventArgs) Handles Pack_Change.Click
-        Dim Newpackchangefrm As New PackChange
-        Newpackchangefrm.MdiParent = Me
-        Newpackchangefrm.Show()
-    End Sub
-
     ' from MainFormOLD.5.vb: TfrRegisterNew
     Private Sub Transfer_Register_Click(sender As Object, e As EventArgs) Handles Transfer_Register.Click
         Dim Newtranregfrm As New TfrRegisterNew
@@ -200,24 +193,6 @@ Partial Public Class MainFormOLD
     ' from MainFormOLD.5.vb: TfrRegDet
     Private Sub Transfer_Register_Detailed_Click(sender As Object, e As EventArgs) Handles Transfer_Register_Detailed.Click
         Dim n As New TfrRegDet()
-        n.MdiParent = Me
-        n.Show()
-    End Sub
-
-    ' from MainFormOLD.5.vb: StockEntry
-    ''' <summary>
-    ''' The PDT conversion entry opens StockEntry. The form name does not follow the menu name, so
-    ''' search by the Handles clause when tracing it.
-    ''' </summary>
-    Private Sub PDT_Conversion_Click(sender As Object, e As EventArgs) Handles PDT_Conversion.Click
-        Dim n As New StockEntry()
-        n.MdiParent = Me
-        n.Show()
-    End Sub
-
-    ' from MainFormOLD.5.vb: Minus
-    Private Sub Minus_Adjustment_Click(sender As Object, e As EventArgs) Handles Minus_Adjustment.Click
-        Dim n As New Minus()
         n.MdiParent = Me
         n.Show()
     End Sub

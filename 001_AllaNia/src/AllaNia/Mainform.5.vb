@@ -696,5 +696,29 @@ Partial Public Class Mainform
         x.Show()
     End Sub
 
+    Private Sub PDTConversionToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PDTConversionToolStripMenuItem.Click
+        Dim frm As New StockEntry
+        frm.MdiParent = Me
+        frm.Show()
+    End Sub
+
+    Private Sub PackChangeToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PackChangeToolStripMenuItem.Click
+        Dim P As New PackChange
+        P.MdiParent = Me
+        P.Show()
+    End Sub
+
+    Private Sub MinusAdjustmentToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MinusAdjustmentToolStripMenuItem.Click
+        Dim m As New Minus
+        m.MdiParent = Me
+        m.Show()
+    End Sub
+
+    Private Sub GrnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GrnCancel.Click
+        Dim GRC As New GRNCancel
+        GRC.MdiParent = Me
+        GRC.Show()
+    End Sub
+
 End Class
 End Namespace

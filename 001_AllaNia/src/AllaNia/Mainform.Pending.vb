@@ -129,27 +129,6 @@ Partial Public Class Mainform
         form.Show()
     End Sub
 
-    ' from Mainform.5.vb: StockEntry
-    Private Sub PDTConversionToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PDTConversionToolStripMenuItem.Click
-        Dim frm As New StockEntry
-        frm.MdiParent = Me
-        frm.Show()
-    End Sub
-
-    ' from Mainform.5.vb: PackChange
-    Private Sub PackChangeToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PackChangeToolStripMenuItem.Click
-        Dim P As New PackChange
-        P.MdiParent = Me
-        P.Show()
-    End Sub
-
-    ' from Mainform.5.vb: Minus
-    Private Sub MinusAdjustmentToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MinusAdjustmentToolStripMenuItem.Click
-        Dim m As New Minus
-        m.MdiParent = Me
-        m.Show()
-    End Sub
-
     ' from Mainform.5.vb: QuotDetReg
     Private Sub QtnDetReg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles QtnDetReg.Click
         Dim q As New QuotDetReg
@@ -163,13 +142,6 @@ Partial Public Class Mainform
         Dim frm As New Tracking
         frm.MdiParent = Me
         frm.Show()
-    End Sub
-
-    ' from Mainform.5.vb: GRNCancel
-    Private Sub GrnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GrnCancel.Click
-        Dim GRC As New GRNCancel
-        GRC.MdiParent = Me
-        GRC.Show()
     End Sub
 
     ' from Mainform.5.vb: SalesOrderRegister
