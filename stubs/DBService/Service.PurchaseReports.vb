@@ -370,6 +370,19 @@ Partial Public Class DBService
             "order by s.st_dt, s.st_cod, s.st_id",
             "f", StmDate(Dtfr), "t", StmDate(Dtto).AddDays(1), "bc", UCase(Trim(Brcod)))
     End Function
+
+    ''' <summary>
+    ''' The updated PDT stock report (UPDStocklist): the lines of the branch's physical stock entries
+    ''' (stkentry, stkentrydet of sql/accounts.Purchase.sql) posted (sh_uflg 'Y') and dated Dtf to
+    ''' Dtt: the count, the book stock the posting found, their difference and its value at the cost.
+    ''' </summary>
+    Public Function fvGetRPT_UPDATEDSTOCKLIST(ByVal sC As String, ByVal Brcod As String, ByVal Dtf As Date, ByVal Dtt As Date, ByVal Wusr As String, ByVal Wpwd As String) As DataSet
+        Return GetDataSet(StockCon(sC), "select h.sh_vn as ""EntryNo"", to_char(h.sh_dt, 'DD/MM/YYYY') as ""Date"", d.sd_pc as ""Code"", p.pm_nm as ""Product"", " &
+            "d.sd_qty as ""PhyQty"", coalesce(d.sd_bqty, 0) as ""BookQty"", d.sd_qty - coalesce(d.sd_bqty, 0) as ""Difference"", coalesce(d.sd_rate, 0) as ""Rate"", " &
+            "(d.sd_qty - coalesce(d.sd_bqty, 0)) * coalesce(d.sd_rate, 0) as ""Value"" from stkentry h join stkentrydet d on d.sd_vn = h.sh_vn and d.sd_brcod = h.sh_brcod " &
+            "left join promas p on p.pm_cod = d.sd_pc where h.sh_uflg = 'Y' and h.sh_dt >= @f and h.sh_dt < @t and h.sh_brcod = @bc order by h.sh_dt, h.sh_vn, d.sd_sno, d.sd_id",
+            "f", Dtf.Date, "t", Dtt.Date.AddDays(1), "bc", UCase(Trim(Brcod)))
+    End Function
 #End Region
 
 #Region "Purchase and purchase return registers (GRN and return tables)"

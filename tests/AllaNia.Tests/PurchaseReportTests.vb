@@ -340,4 +340,30 @@ Public Class PurchaseReportTests
                    f.Close()
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub Updated_pdt_stock_report_lists_the_posted_stock_entries()
+        Sql("delete from stkentrydet where sd_vn in (9701, 9702) and sd_brcod = 'HO'; delete from stkentry where sh_vn in (9701, 9702) and sh_brcod = 'HO'; delete from promas where pm_cod = 'PR2S1'; " &
+            "insert into promas (pm_cod, pm_nm, pm_cc, pm_un) values ('PR2S1', 'PR2 COUNTED SOAP', 'GEN', 1); " &
+            "insert into stkentry (sh_vn, sh_brcod, sh_dt, sh_uflg) values (9701, 'HO', '2026-08-25', 'Y'), (9702, 'HO', '2026-08-26', ''); " &
+            "insert into stkentrydet (sd_vn, sd_brcod, sd_sno, sd_pc, sd_qty, sd_bqty, sd_rate) values (9701, 'HO', 1, 'PR2S1', 8, 10, 4), (9702, 'HO', 1, 'PR2S1', 5, 5, 4)")
+        Ui.Run(Sub()
+                   Dim m = T2.Admin()
+                   Dim f = OpenFrom(Of UPDStocklist)(m.UpdatedPDTStockReportToolStripMenuItem)
+                   f.DtpFr.Value = New Date(2026, 8, 25)
+                   f.DtPto.Value = New Date(2026, 8, 26)
+                   f.txtBc.Text = "HO"
+                   Ui.Messages.Clear()
+                   f.BtnOk.PerformClick()
+                   Ui.Until(Function() f.DgvStk.DataSource IsNot Nothing OrElse Ui.LastMessage() IsNot Nothing)
+                   Assert.True(Ui.LastMessage() Is Nothing, String.Join(" | ", Ui.Messages))
+                   Dim t = CType(f.DgvStk.DataSource, DataTable)
+                   Assert.Equal(1, t.Rows.Count)
+                   Assert.Equal(9701, CInt(t.Rows(0)("EntryNo")))
+                   Assert.Equal("PR2 COUNTED SOAP", CStr(t.Rows(0)("Product")))
+                   Assert.Equal(-2.0, CDbl(t.Rows(0)("Difference")))
+                   Assert.Equal(-8.0, CDbl(t.Rows(0)("Value")))
+                   f.Close()
+               End Sub)
+    End Sub
 End Class

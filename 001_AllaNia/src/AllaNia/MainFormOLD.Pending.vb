@@ -197,12 +197,5 @@ Partial Public Class MainFormOLD
         n.Show()
     End Sub
 
-    ' from MainFormOLD.5.vb: UPDStocklist
-    Private Sub Updated_PDT_Stock_Report_Click(sender As Object, e As EventArgs) Handles Updated_PDT_Stock_Report.Click
-        Dim n As New UPDStocklist()
-        n.MdiParent = Me
-        n.Show()
-    End Sub
-
 End Class
 End Namespace

@@ -1018,5 +1018,11 @@ Partial Public Class Mainform
         form.Show()
     End Sub
 
+    Private Sub UpdatedPDTStockReportToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UpdatedPDTStockReportToolStripMenuItem.Click
+        Dim form As New UPDStocklist
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
 End Class
 End Namespace
