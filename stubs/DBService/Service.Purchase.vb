@@ -1047,5 +1047,39 @@ Partial Public Class DBService
         Return N & " Batches Adjusted"
     End Function
 #End Region
+#Region "Invoice verification"
+    ''' <summary>
+    ''' The branch's GRNs (not cancelled) dated Dtf to Dtt (yyyy/MM/dd): Opt 0 those whose bill is not
+    ''' verified, 1 those verified, else all; with the supplier's bill and amount.
+    ''' </summary>
+    Public Function fvGetTracking(ByVal Scon As String, ByVal Dtf As String, ByVal Dtt As String, ByVal Opt As Integer, ByVal BRCOD As String, ByVal wusr As String, ByVal Wpwd As String) As DataSet
+        Return GetDataSet(StockCon(Scon), "select h.rh_grn as ""GrnNo"", h.rh_dt as ""Date"", a.ac_nm as ""Supplier"", h.rh_rn as ""BillNo"", h.rh_bdt as ""BillDate"", " &
+            "h.rh_amt as ""Amount"", case when h.rh_verify = 1 then 'Y' else '' end as ""Verified"", h.rh_id as ""Id"" from rcthead h left join acmas a on a.ac_cod = h.rh_sup " &
+            "where h.rh_brcod = @br and h.rh_flg <> 'C' and h.rh_dt::date between @f and @t and (@opt not in (0, 1) or coalesce(h.rh_verify, 0) = @opt) order by h.rh_dt, h.rh_id",
+            "br", Trim(BRCOD), "f", StmDate(Dtf).Date, "t", StmDate(Dtt).Date, "opt", Opt)
+    End Function
+
+    ''' <summary>Marks the GRNs of XS (rows with their Id) verified by Usr; returns the message shown.</summary>
+    Public Function fsUpdateVERIFY(ByVal sCons As String, ByVal XS As String, ByVal Usr As String, ByVal wusr As String, ByVal wpwd As String) As String
+        Dim N As Integer = 0
+        Using Cn As NpgsqlConnection = Connect(sCons)
+            Using Tx As NpgsqlTransaction = Cn.BeginTransaction()
+                For Each R As XmlData In TableRows(XS)
+                    N += Run(Cn, "update rcthead set rh_verify = 1, rh_vusr = @usr, rh_vdt = now() where rh_id = @id and rh_flg <> 'C'", "usr", Usr, "id", R.Int("Id"))
+                Next
+                Tx.Commit()
+            End Using
+        End Using
+        Return N & " Bills Verified"
+    End Function
+#End Region
+#Region "Branch and firm stock"
+    ''' <summary>One product's stock in each branch of the catalog's year (sC: the inventory catalog): BranchCode, Branch, Product, UOM and Stock in packs.</summary>
+    Public Function fvGetVIEWBRSTOCK(ByVal sC As String, ByVal Code As String, ByVal Usr As String, ByVal Pwd As String) As DataSet
+        Return GetDataSet(StockCon(sC), "select s.st_brcod as ""BranchCode"", min(b.br_nm) as ""Branch"", min(p.pm_nm) as ""Product"", min(p.pm_uom) as ""UOM"", " &
+            "sum(coalesce(s.st_qty, 0)) / min(coalesce(nullif(p.pm_un, 0), 1)) as ""Stock"" from stomas s join promas p on p.pm_cod = s.st_cod " &
+            "left join brmas b on b.br_cod = s.st_brcod where s.st_cod = @code group by s.st_brcod order by s.st_brcod", "code", Trim(Code))
+    End Function
+#End Region
 End Class
 End Namespace

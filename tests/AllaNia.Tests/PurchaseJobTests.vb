@@ -417,4 +417,57 @@ Public Class PurchaseJobTests
                    f.Close()
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub A_verified_bill_leaves_the_pending_invoices()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Seed()
+                   Dim Srv As New DBService.DBService With {.Url = m_URL}
+                   For Each s In {"delete from rcthead where rh_grn = 'PS2-9501'",
+                                  "insert into rcthead (rh_grn, rh_brcod, rh_dt, rh_bdt, rh_rn, rh_sup, rh_amt) values ('PS2-9501', 'HO', '2026-11-08', '2026-11-07', 'PS2-TRK', 'PS2SUP', 100)"}
+                       Assert.True(Srv.fbUPDAquery(m_Constring, s, "", ""), s)
+                   Next
+                   Dim f = OpenFrom(Of Tracking)(m.PurchaseApprovalToolStripMenuItem)
+                   f.txtBranch.Text = "HO"
+                   f.DtpFr.Value = New Date(2026, 11, 8)
+                   f.DtPto.Value = New Date(2026, 11, 8)
+                   f.CmbOpt.SelectedIndex = 0
+                   f.BtnOk.PerformClick()
+                   Dim row = f.DgvGrn.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells("BillNo").Value) = "PS2-TRK")
+                   Assert.Equal("PS2 SUPPLIER", CStr(row.Cells("Supplier").Value))
+                   row.Cells("Sel").Value = True
+                   Ui.AnswerYes = True
+                   Try
+                       f.BtnVerify.PerformClick()
+                   Finally
+                       Ui.AnswerYes = False
+                   End Try
+                   Assert.Equal("1", Scalar("select rh_verify from rcthead where rh_grn = 'PS2-9501'"))
+                   Assert.DoesNotContain(f.DgvGrn.Rows.Cast(Of DataGridViewRow)(), Function(r) CStr(r.Cells("BillNo").Value) = "PS2-TRK")
+                   f.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Firmwise_stock_shows_the_products_stock_in_each_branch_of_the_firm()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Dim Srv As New DBService.DBService With {.Url = m_URL}
+                   For Each s In {"delete from stomas where st_cod = 'PS2P7'", "insert into promas (pm_cod, pm_nm, pm_un) select 'PS2P7', 'PS2 MUG', 1 where not exists (select 1 from promas where pm_cod = 'PS2P7')",
+                                  "insert into stomas (st_cod, st_pmid, st_brcod, st_qty) select 'PS2P7', pm_id, 'HO', q from promas, (values (7.0), (5.0)) v(q) where pm_cod = 'PS2P7'"}
+                       Assert.True(Srv.fbUPDAquery(m_Constring, s, "", ""), s)
+                   Next
+                   Dim f = OpenFrom(Of GlobalStock)(m.FirmwiseStock)
+                   f.TxtPc.Text = "PS2P7"
+                   Validate(f, "TxtPc_Validating")
+                   f.BtnOk.PerformClick()
+                   Dim t = CType(f.DgvStock.DataSource, DataTable)
+                   Dim r = t.Select("BranchCode = 'HO'").Single()
+                   Assert.Equal(m_sFirm, CStr(r("Firm")))
+                   Assert.Equal(12.0, CDbl(r("Stock")))
+                   Assert.Equal(12.0, Val(f.LblTotal.Text))
+                   f.Close()
+               End Sub)
+    End Sub
 End Class

@@ -720,5 +720,17 @@ Partial Public Class Mainform
         GRC.Show()
     End Sub
 
+    Private Sub PurchaseApprovalToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PurchaseApprovalToolStripMenuItem.Click
+        Dim frm As New Tracking
+        frm.MdiParent = Me
+        frm.Show()
+    End Sub
+
+    Private Sub FirmwiseStock_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FirmwiseStock.Click
+        Dim frmGS As New GlobalStock
+        frmGS.MdiParent = Me
+        frmGS.Show()
+    End Sub
+
 End Class
 End Namespace

@@ -130,25 +130,11 @@ Partial Public Class Mainform
         q.Show()
     End Sub
 
-    ' from Mainform.5.vb: Tracking
-    Private Sub PurchaseApprovalToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PurchaseApprovalToolStripMenuItem.Click
-        Dim frm As New Tracking
-        frm.MdiParent = Me
-        frm.Show()
-    End Sub
-
     ' from Mainform.5.vb: SalesOrderRegister
     Private Sub salesordrpt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles salesordrpt.Click
         Dim s As New SalesOrderRegister
         s.MdiParent = Me
         s.Show()
-    End Sub
-
-    ' from Mainform.5.vb: GlobalStock
-    Private Sub FirmwiseStock_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FirmwiseStock.Click
-        Dim frmGS As New GlobalStock
-        frmGS.MdiParent = Me
-        frmGS.Show()
     End Sub
 
     ' from Mainform.5.vb: EINV
