@@ -10,7 +10,8 @@
 ' (sql/accounts.Purchase.sql); the indent report reads the branch indents (sql/accounts.Purchase.sql).
 ' The purchase order, purchase and purchase return registers read the purchase orders (lpohead,
 ' lpodet), the posted GRNs (rcthead, rctdet) and purchase returns (prethead, pretdet) of
-' sql/accounts.Purchase.sql; the pending transfers the branch transfers (tfrhead, sql/accounts.Sales.sql).
+' sql/accounts.Purchase.sql; the pending transfers the branch transfers (tfrhead, sql/accounts.Sales.sql);
+' the updated PDT stock report the posted physical stock entries (stkentry, stkentrydet).
 Imports System.Xml
 Imports Npgsql
 
