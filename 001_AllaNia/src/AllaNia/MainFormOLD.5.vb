@@ -415,5 +415,23 @@ Partial Public Class MainFormOLD
         n.Show()
     End Sub
 
+    Private Sub Bill_Wise_Purchase_Click(sender As Object, e As EventArgs) Handles Bill_Wise_Purchase.Click
+        Dim New_Billwise_purchase As New PurchaseRegBillwise()
+        New_Billwise_purchase.MdiParent = Me
+        New_Billwise_purchase.Show()
+    End Sub
+
+    Private Sub Adhoc_Pending_Register_Click(sender As Object, e As EventArgs) Handles Adhoc_Pending_Register.Click
+        Dim Nwadhoc As New AdhocRegNew
+        Nwadhoc.MdiParent = Me
+        Nwadhoc.Show()
+    End Sub
+
+    Private Sub Updated_PDT_Stock_Report_Click(sender As Object, e As EventArgs) Handles Updated_PDT_Stock_Report.Click
+        Dim n As New UPDStocklist()
+        n.MdiParent = Me
+        n.Show()
+    End Sub
+
 End Class
 End Namespace

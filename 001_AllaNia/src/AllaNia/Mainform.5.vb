@@ -708,5 +708,29 @@ Partial Public Class Mainform
         frmGS.Show()
     End Sub
 
+    Private Sub PendingTransferToUpdateToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PendingTransferToUpdateToolStripMenuItem.Click
+        Dim f As New UnUpdReg
+        f.MdiParent = Me
+        f.Show()
+    End Sub
+
+    Private Sub PendingPurchaseOrderToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PendingPurchaseOrderToolStripMenuItem.Click
+        Dim p As New PendPuOrd
+        p.MdiParent = Me
+        p.Show()
+    End Sub
+
+    Private Sub PurchaseRegisterImportToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PurchaseRegisterImportToolStripMenuItem.Click
+        Dim p As New ImportPuReg
+        p.MdiParent = Me
+        p.Show()
+    End Sub
+
+    Private Sub ConsolidatedPOToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ConsolidatedPOToolStripMenuItem.Click
+        Dim frm1 As PoAnalysis = New PoAnalysis()
+        frm1.MdiParent = Me
+        frm1.Show()
+    End Sub
+
 End Class
 End Namespace

@@ -5,15 +5,6 @@ Namespace allaNia
 Partial Public Class Mainform
     Inherits System.Windows.Forms.Form
 
-    ' from Mainform.2.vb: PurchaseRegNew
-    Private Sub PurchaseRegisterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-
-        Dim Lobj As New PurchaseRegNew
-        Lobj.MdiParent = Me
-        Lobj.Show()
-
-    End Sub
-
     ' from Mainform.4.vb: gpbill
     Private Sub BillwiseGPToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         ' gpbill differs from GpBil, which the BillWiseGP menu opens, by more than case, so they
@@ -31,24 +22,6 @@ Partial Public Class Mainform
         Dim billsale As New Billsale
         billsale.MdiParent = Me
         billsale.Show()
-    End Sub
-
-    ' from Mainform.4.vb: AdhocRegNew
-    Private Sub Adhoc_Register_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        ' AdhocRegNew is also opened by the AdhocPendingRegister menu item.
-        Dim product As New AdhocRegNew
-        product.MdiParent = Me
-        product.Show()
-    End Sub
-
-    ' from Mainform.4.vb: purchaseregbillwise
-    Private Sub ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        ' purchaseregbillwise is the same type as PurchaseRegBillwise, which the BillWisePurhase
-        ' menu also opens.
-        Dim form As New purchaseregbillwise
-        form.MdiParent = Me
-        form.Show()
-
     End Sub
 
     ' from Mainform.4.vb: Tfrcopy
@@ -141,36 +114,6 @@ Partial Public Class Mainform
         form.Show()
     End Sub
 
-    ' from Mainform.4.vb: PurchaseRegNew
-    Private Sub PurchaseRegisterToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PurchaseRegisterToolStripMenuItem.Click
-        ' The purchase register in the purchase menu opens PurchaseRegNew. The accounts purchase
-        ' register opens AcPurRegNew.
-        Dim form As New PurchaseRegNew
-        form.MdiParent = Me
-        form.Show()
-    End Sub
-
-    ' from Mainform.4.vb: AdhocRegNew
-    Private Sub AdhocPendingRegisterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AdhocPendingRegisterToolStripMenuItem.Click
-        Dim form As New AdhocRegNew
-        form.MdiParent = Me
-        form.Show()
-    End Sub
-
-    ' from Mainform.4.vb: PurchaseRegBillwise
-    Private Sub BillWisePurhaseToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BillWisePurhaseToolStripMenuItem.Click
-        Dim form As New PurchaseRegBillwise
-        form.MdiParent = Me
-        form.Show()
-    End Sub
-
-    ' from Mainform.4.vb: UPDStocklist
-    Private Sub UpdatedPDTStockReportToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UpdatedPDTStockReportToolStripMenuItem.Click
-        Dim form As New UPDStocklist
-        form.MdiParent = Me
-        form.Show()
-    End Sub
-
     ' from Mainform.4.vb: Locissue
     Private Sub LocationIssueToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LocationIssueToolStripMenuItem.Click
         ' The location issue menu opens Locissue.
@@ -187,39 +130,11 @@ Partial Public Class Mainform
         q.Show()
     End Sub
 
-    ' from Mainform.5.vb: UnUpdReg
-    Private Sub PendingTransferToUpdateToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PendingTransferToUpdateToolStripMenuItem.Click
-        Dim f As New UnUpdReg
-        f.MdiParent = Me
-        f.Show()
-    End Sub
-
-    ' from Mainform.5.vb: PendPuOrd
-    Private Sub PendingPurchaseOrderToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PendingPurchaseOrderToolStripMenuItem.Click
-        Dim p As New PendPuOrd
-        p.MdiParent = Me
-        p.Show()
-    End Sub
-
-    ' from Mainform.5.vb: ImportPuReg
-    Private Sub PurchaseRegisterImportToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PurchaseRegisterImportToolStripMenuItem.Click
-        Dim p As New ImportPuReg
-        p.MdiParent = Me
-        p.Show()
-    End Sub
-
     ' from Mainform.5.vb: SalesOrderRegister
     Private Sub salesordrpt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles salesordrpt.Click
         Dim s As New SalesOrderRegister
         s.MdiParent = Me
         s.Show()
-    End Sub
-
-    ' from Mainform.5.vb: PoAnalysis
-    Private Sub ConsolidatedPOToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ConsolidatedPOToolStripMenuItem.Click
-        Dim frm1 As PoAnalysis = New PoAnalysis()
-        frm1.MdiParent = Me
-        frm1.Show()
     End Sub
 
     ' from Mainform.5.vb: EINV
