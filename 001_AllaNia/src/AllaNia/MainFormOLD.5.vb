@@ -393,6 +393,46 @@ Partial Public Class MainFormOLD
         new_gp_cus_frm.Show()
     End Sub
 
+    Private Sub Pack_Change_Click(sender As Object, e As EventArgs) Handles Pack_Change.Click
+        Dim Newpackchangefrm As New PackChange
+        Newpackchangefrm.MdiParent = Me
+        Newpackchangefrm.Show()
+    End Sub
+
+    ''' <summary>
+    ''' The PDT conversion entry opens StockEntry. The form name does not follow the menu name, so
+    ''' search by the Handles clause when tracing it.
+    ''' </summary>
+    Private Sub PDT_Conversion_Click(sender As Object, e As EventArgs) Handles PDT_Conversion.Click
+        Dim n As New StockEntry()
+        n.MdiParent = Me
+        n.Show()
+    End Sub
+
+    Private Sub Minus_Adjustment_Click(sender As Object, e As EventArgs) Handles Minus_Adjustment.Click
+        Dim n As New Minus()
+        n.MdiParent = Me
+        n.Show()
+    End Sub
+
+    Private Sub Bill_Wise_Purchase_Click(sender As Object, e As EventArgs) Handles Bill_Wise_Purchase.Click
+        Dim New_Billwise_purchase As New PurchaseRegBillwise()
+        New_Billwise_purchase.MdiParent = Me
+        New_Billwise_purchase.Show()
+    End Sub
+
+    Private Sub Adhoc_Pending_Register_Click(sender As Object, e As EventArgs) Handles Adhoc_Pending_Register.Click
+        Dim Nwadhoc As New AdhocRegNew
+        Nwadhoc.MdiParent = Me
+        Nwadhoc.Show()
+    End Sub
+
+    Private Sub Updated_PDT_Stock_Report_Click(sender As Object, e As EventArgs) Handles Updated_PDT_Stock_Report.Click
+        Dim n As New UPDStocklist()
+        n.MdiParent = Me
+        n.Show()
+    End Sub
+
     Private Sub Quotation_Register_Click(sender As Object, e As EventArgs) Handles Quotation_Register.Click
         Dim Newquotationreg As New QTNRegNew
         Newquotationreg.MdiParent = Me

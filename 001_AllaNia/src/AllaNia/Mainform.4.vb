@@ -926,12 +926,6 @@ Partial Public Class Mainform
         form.Show()
     End Sub
 
-    Private Sub TransferCopyToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TransferCopyToolStripMenuItem.Click
-        Dim form As New Tfrcopy
-        form.MdiParent = Me
-        form.Show()
-    End Sub
-
     Private Sub DeptWiseSalesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeptWiseSalesToolStripMenuItem.Click
         ' The variable here is named forms. It holds only this new instance.
         Dim forms As New deptwisesales
@@ -942,12 +936,6 @@ Partial Public Class Mainform
     Private Sub SalesSummaryToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalesSummaryToolStripMenuItem.Click
         ' The sales summary menu opens salesmanwise. SalesManWiseSales opens SalesmanwiseDetails.
         Dim form As New salesmanwise
-        form.MdiParent = Me
-        form.Show()
-    End Sub
-
-    Private Sub TransferCancelToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TransferCancelToolStripMenuItem.Click
-        Dim form As New Tfrcancel
         form.MdiParent = Me
         form.Show()
     End Sub
@@ -992,6 +980,48 @@ Partial Public Class Mainform
         Dim frm As New GPCUS
         frm.MdiParent = Me
         frm.Show()
+    End Sub
+
+    Private Sub Adhoc_Register_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        ' AdhocRegNew is also opened by the AdhocPendingRegister menu item.
+        Dim product As New AdhocRegNew
+        product.MdiParent = Me
+        product.Show()
+    End Sub
+
+    Private Sub ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        ' purchaseregbillwise is the same type as PurchaseRegBillwise, which the BillWisePurhase
+        ' menu also opens.
+        Dim form As New purchaseregbillwise
+        form.MdiParent = Me
+        form.Show()
+
+    End Sub
+
+    Private Sub PurchaseRegisterToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PurchaseRegisterToolStripMenuItem.Click
+        ' The purchase register in the purchase menu opens PurchaseRegNew. The accounts purchase
+        ' register opens AcPurRegNew.
+        Dim form As New PurchaseRegNew
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    Private Sub AdhocPendingRegisterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AdhocPendingRegisterToolStripMenuItem.Click
+        Dim form As New AdhocRegNew
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    Private Sub BillWisePurhaseToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BillWisePurhaseToolStripMenuItem.Click
+        Dim form As New PurchaseRegBillwise
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    Private Sub UpdatedPDTStockReportToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UpdatedPDTStockReportToolStripMenuItem.Click
+        Dim form As New UPDStocklist
+        form.MdiParent = Me
+        form.Show()
     End Sub
 
     Private Sub BillwiseSalesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BillwiseSalesToolStripMenuItem.Click
@@ -1056,6 +1086,18 @@ Partial Public Class Mainform
     ''' </summary>
     Private Sub TfrRegDet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TfrRegDet.Click
         Dim form As New TfrRegDet
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    Private Sub TransferCopyToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TransferCopyToolStripMenuItem.Click
+        Dim form As New Tfrcopy
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    Private Sub TransferCancelToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TransferCancelToolStripMenuItem.Click
+        Dim form As New Tfrcancel
         form.MdiParent = Me
         form.Show()
     End Sub

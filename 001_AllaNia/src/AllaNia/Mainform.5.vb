@@ -648,18 +648,6 @@ Partial Public Class Mainform
         bc.Show()
     End Sub
 
-    Private Sub RedeemPointToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RedeemPointToolStripMenuItem.Click
-        Dim C As New Redeem
-        C.MdiParent = Me
-        C.Show()
-    End Sub
-
-    Private Sub EinvCopy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EinvCopy.Click
-        Dim frm1 As New EINV
-        frm1.MdiParent = Me
-        frm1.Show()
-    End Sub
-
     Private Sub DocumentNoInitilizationToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DocumentNoInitilizationToolStripMenuItem.Click
         Dim p As New VoucherInit
         p.MdiParent = Me
@@ -668,12 +656,6 @@ Partial Public Class Mainform
 
     Private Sub BackupToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BackupToolStripMenuItem.Click
         Dim frm1 As New Backup
-        frm1.MdiParent = Me
-        frm1.Show()
-    End Sub
-
-    Private Sub Ecrncopy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Ecrncopy.Click
-        Dim frm1 As New ECRN
         frm1.MdiParent = Me
         frm1.Show()
     End Sub
@@ -690,11 +672,89 @@ Partial Public Class Mainform
         x.Show()
     End Sub
 
+    Private Sub PDTConversionToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PDTConversionToolStripMenuItem.Click
+        Dim frm As New StockEntry
+        frm.MdiParent = Me
+        frm.Show()
+    End Sub
+
+    Private Sub PackChangeToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PackChangeToolStripMenuItem.Click
+        Dim P As New PackChange
+        P.MdiParent = Me
+        P.Show()
+    End Sub
+
+    Private Sub MinusAdjustmentToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MinusAdjustmentToolStripMenuItem.Click
+        Dim m As New Minus
+        m.MdiParent = Me
+        m.Show()
+    End Sub
+
+    Private Sub PurchaseApprovalToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PurchaseApprovalToolStripMenuItem.Click
+        Dim frm As New Tracking
+        frm.MdiParent = Me
+        frm.Show()
+    End Sub
+
+    Private Sub GrnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GrnCancel.Click
+        Dim GRC As New GRNCancel
+        GRC.MdiParent = Me
+        GRC.Show()
+    End Sub
+
+    Private Sub FirmwiseStock_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FirmwiseStock.Click
+        Dim frmGS As New GlobalStock
+        frmGS.MdiParent = Me
+        frmGS.Show()
+    End Sub
+
+    Private Sub PendingTransferToUpdateToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PendingTransferToUpdateToolStripMenuItem.Click
+        Dim f As New UnUpdReg
+        f.MdiParent = Me
+        f.Show()
+    End Sub
+
+    Private Sub PendingPurchaseOrderToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PendingPurchaseOrderToolStripMenuItem.Click
+        Dim p As New PendPuOrd
+        p.MdiParent = Me
+        p.Show()
+    End Sub
+
+    Private Sub PurchaseRegisterImportToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PurchaseRegisterImportToolStripMenuItem.Click
+        Dim p As New ImportPuReg
+        p.MdiParent = Me
+        p.Show()
+    End Sub
+
+    Private Sub ConsolidatedPOToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ConsolidatedPOToolStripMenuItem.Click
+        Dim frm1 As PoAnalysis = New PoAnalysis()
+        frm1.MdiParent = Me
+        frm1.Show()
+    End Sub
+
     Private Sub QtnDetReg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles QtnDetReg.Click
         Dim q As New QuotDetReg
 
         q.MdiParent = Me
         q.Show()
+    End Sub
+
+    Private Sub EinvCopy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EinvCopy.Click
+        Dim frm1 As New EINV
+        frm1.MdiParent = Me
+        frm1.Show()
+    End Sub
+
+    Private Sub Ecrncopy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Ecrncopy.Click
+        Dim frm1 As New ECRN
+        frm1.MdiParent = Me
+        frm1.Show()
+    End Sub
+
+    Private Sub RedeemPointToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RedeemPointToolStripMenuItem.Click
+        Dim C As New Redeem
+        C.MdiParent = Me
+        C.Show()
     End Sub
 
 End Class
