@@ -1,15 +1,15 @@
 Imports allaNia
 
 ''' <summary>The sales registers (Inventory > Reports > Sales Reports) over bills that Billing saves on
-''' the working date (the product S2P1 sold, sent on a delivery note or transferred), and over sales
+''' the working date (the product RGP1 sold, sent on a delivery note or transferred), and over sales
 ''' returns and quotations of that date.</summary>
 Public Class SalesRegisterTests
-    ''' <summary>A pen S2P1 at 10 with stock at HO, sold to the sales account SALES.</summary>
+    ''' <summary>A pen RGP1 at 10 with stock at HO, sold to the sales account SALES.</summary>
     Private Shared Sub Seed()
         Account("SALES", "SALES ACCOUNT", "SA")
         Dim Srv As New DBService.DBService With {.Url = m_URL}
-        For Each s In {"insert into promas (pm_cod, pm_nm, pm_un, pm_srt, pm_saaccod) select 'S2P1', 'S2 PEN', 1, 10, 'SALES' where not exists (select 1 from promas where pm_cod = 'S2P1')",
-                       "insert into stomas (st_cod, st_pmid, st_brcod, st_qty, st_nrt, st_srt, st_mrp) select 'S2P1', pm_id, 'HO', 500, 6, 10, 12 from promas where pm_cod = 'S2P1' and not exists (select 1 from stomas where st_cod = 'S2P1')"}
+        For Each s In {"insert into promas (pm_cod, pm_nm, pm_un, pm_srt, pm_saaccod) select 'RGP1', 'RG PEN', 1, 10, 'SALES' where not exists (select 1 from promas where pm_cod = 'RGP1')",
+                       "insert into stomas (st_cod, st_pmid, st_brcod, st_qty, st_nrt, st_srt, st_mrp) select 'RGP1', pm_id, 'HO', 500, 6, 10, 12 from promas where pm_cod = 'RGP1' and not exists (select 1 from stomas where st_cod = 'RGP1')"}
             Assert.True(Srv.fbUPDAquery(m_Constring, s, "", ""), s)
         Next
     End Sub
@@ -30,7 +30,7 @@ Public Class SalesRegisterTests
                                Dim d = Ui.Open(Of DataLoader)()
                                If d Is Nothing OrElse Not d.Visible Then Exit Sub
                                t.Stop()
-                               Clipboard.SetText("S2P1" & vbTab & "S2 PEN" & vbTab & qty & vbTab & "0" & vbTab & "10" & vbTab & "0" & vbCrLf)
+                               Clipboard.SetText("RGP1" & vbTab & "RG PEN" & vbTab & qty & vbTab & "0" & vbTab & "10" & vbTab & "0" & vbCrLf)
                                d.BtnPaste.PerformClick()
                                d.BtnOk.PerformClick()
                            End Sub
@@ -52,14 +52,14 @@ Public Class SalesRegisterTests
         Return r.Rows(0)
     End Function
 
-    ''' <summary>Head table Hd's document No on the working date to C001 with a line of 2 S2 PEN at 10
+    ''' <summary>Head table Hd's document No on the working date to C001 with a line of 2 RG PEN at 10
     ''' (a quotation with approval Flg), written into the tables QUOTE and CreditNote save into.</summary>
     Private Shared Function Doc(hd As String, det As String, no As String, Optional flg As Integer = -1) As Long
         Dim Srv As New DBService.DBService With {.Url = m_URL}
         Dim dt = Format(m_Date, "yyyy-MM-dd")
         If Q("select 1 from " & hd & " where sh_no = '" & no & "'").Rows.Count = 0 Then
-            For Each s In {"insert into " & hd & " (sh_no, sh_dt, sh_brcod, sh_cucod, sh_name, sh_rc, sh_amt, sh_disamt, sh_tax, sh_cess, sh_coi" & If(flg >= 0, ", sh_approvalflg", "") & ") values ('" & no & "', '" & dt & "', 'HO', 'C001', 'S2 PARTY', 'R01', 20, 0, 0, 0, 0" & If(flg >= 0, ", " & flg, "") & ")",
-                           "insert into " & det & " (sd_shid, sd_dt, sd_slno, sd_pc, sd_pn, sd_qty, sd_frq, sd_un, sd_bun, sd_srt, sd_amt, sd_disamt) select sh_id, sh_dt, 1, 'S2P1', 'S2 PEN', 2, 0, 1, 1, 10, 20, 0 from " & hd & " where sh_no = '" & no & "'"}
+            For Each s In {"insert into " & hd & " (sh_no, sh_dt, sh_brcod, sh_cucod, sh_name, sh_rc, sh_amt, sh_disamt, sh_tax, sh_cess, sh_coi" & If(flg >= 0, ", sh_approvalflg", "") & ") values ('" & no & "', '" & dt & "', 'HO', 'C001', 'RG PARTY', 'R01', 20, 0, 0, 0, 0" & If(flg >= 0, ", " & flg, "") & ")",
+                           "insert into " & det & " (sd_shid, sd_dt, sd_slno, sd_pc, sd_pn, sd_qty, sd_frq, sd_un, sd_bun, sd_srt, sd_amt, sd_disamt) select sh_id, sh_dt, 1, 'RGP1', 'RG PEN', 2, 0, 1, 1, 10, 20, 0 from " & hd & " where sh_no = '" & no & "'"}
                 Assert.True(Srv.fbUPDAquery(m_Constring, s, "", ""), s)
             Next
         End If
@@ -85,7 +85,7 @@ Public Class SalesRegisterTests
                    Dim no = Trim(CStr(Bill(m, 0, "C001", 3)("sh_no")))
                    Dim f = OpenFrom(Of SalRegDet)(m.BillwiseSalesToolStripMenuItem)
                    ShowDay(f.DtpFr, f.DtPto, f.BtnOk)
-                   Assert.Contains(Shown(f), Function(x) x.StartsWith(no & "|") AndAlso x.Contains("|S2P1|S2 PEN|3|") AndAlso x.EndsWith("|30"))
+                   Assert.Contains(Shown(f), Function(x) x.StartsWith(no & "|") AndAlso x.Contains("|RGP1|RG PEN|3|") AndAlso x.EndsWith("|30"))
                    f.Close()
                End Sub)
     End Sub
@@ -101,7 +101,7 @@ Public Class SalesRegisterTests
                    Assert.Equal(40.0, CDbl(f.GridView1.GetRowCellValue(h, "Net")))
                    f.GridView1.FocusedRowHandle = h
                    Call_(f, "GridView1_KeyDown", f.GridView1, New KeyEventArgs(Keys.Enter))
-                   Assert.Equal("S2 PEN", Shown(f).Single().Split("|"c)(1))
+                   Assert.Equal("RG PEN", Shown(f).Single().Split("|"c)(1))
                    f.Close()
                End Sub)
     End Sub
@@ -113,7 +113,7 @@ Public Class SalesRegisterTests
                    Dim no = Trim(CStr(Bill(m, 2, "C001", 6)("sh_no")))
                    Dim f = OpenFrom(Of DCRegDet)(m.DCRegisterDetailedToolStripMenuItem)
                    ShowDay(f.DtpFr, f.DtPto, f.BtnOk)
-                   Assert.Contains(Shown(f), Function(x) x.StartsWith(no & "|") AndAlso x.Contains("|S2P1|S2 PEN|6|"))
+                   Assert.Contains(Shown(f), Function(x) x.StartsWith(no & "|") AndAlso x.Contains("|RGP1|RG PEN|6|"))
                    f.Close()
                End Sub)
     End Sub
@@ -141,7 +141,7 @@ Public Class SalesRegisterTests
                    Dim no = Trim(CStr(Bill(m, 1, "C001", 7)("sh_no")))
                    Dim f = OpenFrom(Of TfrRegDet)(m.TfrRegDet)
                    ShowDay(f.DtpFr, f.DtPto, f.BtnOk)
-                   Assert.Contains(Shown(f), Function(x) x.StartsWith(no & "|") AndAlso x.Contains("|S2P1|S2 PEN|7|"))
+                   Assert.Contains(Shown(f), Function(x) x.StartsWith(no & "|") AndAlso x.Contains("|RGP1|RG PEN|7|"))
                    f.Close()
                End Sub)
     End Sub
@@ -173,14 +173,14 @@ Public Class SalesRegisterTests
     Public Sub Sales_return_register_shows_a_return_and_its_lines()
         Ui.Run(Sub()
                    Dim m = Admin()
-                   Dim id = Doc("srethead", "sretdet", "S2R1")
+                   Dim id = Doc("srethead", "sretdet", "RGR1")
                    Dim f = OpenFrom(Of SalesRetRegisterNew)(m.SalesReturnRegisterToolStripMenuItem)
                    ShowDay(f.DtpFr, f.DtPto, f.BtnOk)
                    Dim h = Enumerable.Range(0, f.GridView1.DataRowCount).First(Function(i) CLng(f.GridView1.GetRowCellValue(i, "Id")) = id)
-                   Assert.Equal("S2R1", Trim(CStr(f.GridView1.GetRowCellValue(h, "BillNo"))))
+                   Assert.Equal("RGR1", Trim(CStr(f.GridView1.GetRowCellValue(h, "BillNo"))))
                    f.GridView1.FocusedRowHandle = h
                    Call_(f, "GridView1_KeyDown", f.GridView1, New KeyEventArgs(Keys.Enter))
-                   Assert.Equal("S2P1|S2 PEN|2", String.Join("|", Shown(f).Single().Split("|"c).Take(3)))
+                   Assert.Equal("RGP1|RG PEN|2", String.Join("|", Shown(f).Single().Split("|"c).Take(3)))
                    f.Close()
                End Sub)
     End Sub
@@ -189,10 +189,10 @@ Public Class SalesRegisterTests
     Public Sub Sales_return_detailed_register_shows_the_lines_of_a_return()
         Ui.Run(Sub()
                    Dim m = Admin()
-                   Doc("srethead", "sretdet", "S2R2")
+                   Doc("srethead", "sretdet", "RGR2")
                    Dim f = OpenFrom(Of SRetRegDet)(m.SalesReturnDetailedRegisterToolStripMenuItem)
                    ShowDay(f.DtpFr, f.DtPto, f.BtnOk)
-                   Assert.Contains(Shown(f), Function(x) x.StartsWith("S2R2|") AndAlso x.Contains("|S2P1|S2 PEN|2|"))
+                   Assert.Contains(Shown(f), Function(x) x.StartsWith("RGR2|") AndAlso x.Contains("|RGP1|RG PEN|2|"))
                    f.Close()
                End Sub)
     End Sub
@@ -201,7 +201,7 @@ Public Class SalesRegisterTests
     Public Sub Quotation_register_shows_the_quotations_of_a_customer()
         Ui.Run(Sub()
                    Dim m = Admin()
-                   Dim id = Doc("quothead", "quotdet", "S2Q1", 0)
+                   Dim id = Doc("quothead", "quotdet", "RGQ1", 0)
                    Dim f = OpenFrom(Of QTNRegNew)(m.QuotationRegisterToolStripMenuItem)
                    f.TxtCode.Text = "C001"
                    ShowDay(f.DtpFr, f.DtPto, f.BtnOk)
@@ -209,9 +209,9 @@ Public Class SalesRegisterTests
                    Assert.Equal(20.0, CDbl(f.GridView1.GetRowCellValue(h, "Net")))
                    f.GridView1.FocusedRowHandle = h
                    Call_(f, "GridView1_KeyDown", f.GridView1, New KeyEventArgs(Keys.Enter))
-                   Assert.Equal("S2 PEN", Shown(f).Single().Split("|"c)(1))
+                   Assert.Equal("RG PEN", Shown(f).Single().Split("|"c)(1))
                    Call_(f, "LedView_KeyDown", f.LedView, New KeyEventArgs(Keys.Escape))
-                   f.TxtCode.Text = "S2NONE"
+                   f.TxtCode.Text = "RGNONE"
                    f.BtnOk.PerformClick()
                    Assert.Empty(Shown(f))
                    f.Close()
@@ -222,10 +222,10 @@ Public Class SalesRegisterTests
     Public Sub Quotation_detailed_register_shows_the_lines_of_a_quotation()
         Ui.Run(Sub()
                    Dim m = Admin()
-                   Doc("quothead", "quotdet", "S2Q2", 0)
+                   Doc("quothead", "quotdet", "RGQ2", 0)
                    Dim f = OpenFrom(Of QuotDetReg)(m.ToolStripMenuquotdetreg)
                    ShowDay(f.DtpFr, f.DtPto, f.BtnOk)
-                   Assert.Contains(Shown(f), Function(x) x.StartsWith("S2Q2|") AndAlso x.Contains("|S2P1|S2 PEN|2|"))
+                   Assert.Contains(Shown(f), Function(x) x.StartsWith("RGQ2|") AndAlso x.Contains("|RGP1|RG PEN|2|"))
                    f.Close()
                End Sub)
     End Sub
@@ -234,16 +234,16 @@ Public Class SalesRegisterTests
     Public Sub Quotation_status_shows_pending_and_closed_quotations_apart()
         Ui.Run(Sub()
                    Dim m = Admin()
-                   Doc("quothead", "quotdet", "S2Q3", 0)
-                   Doc("quothead", "quotdet", "S2Q4", 5)
+                   Doc("quothead", "quotdet", "RGQ3", 0)
+                   Doc("quothead", "quotdet", "RGQ4", 5)
                    Dim f = OpenFrom(Of QuoteStatus)(m.QuotationStatusToolStripMenuItem)
                    ShowDay(f.DtpFr, f.DtPto, f.BtnOk)
-                   Assert.Contains(Shown(f), Function(x) x.StartsWith("S2Q3|") AndAlso x.Contains("|Pending|"))
-                   Assert.DoesNotContain(Shown(f), Function(x) x.StartsWith("S2Q4|"))
+                   Assert.Contains(Shown(f), Function(x) x.StartsWith("RGQ3|") AndAlso x.Contains("|Pending|"))
+                   Assert.DoesNotContain(Shown(f), Function(x) x.StartsWith("RGQ4|"))
                    f.CmbOpt.SelectedIndex = 1
                    f.BtnOk.PerformClick()
-                   Assert.Contains(Shown(f), Function(x) x.StartsWith("S2Q4|") AndAlso x.Contains("|Closed|"))
-                   Assert.DoesNotContain(Shown(f), Function(x) x.StartsWith("S2Q3|"))
+                   Assert.Contains(Shown(f), Function(x) x.StartsWith("RGQ4|") AndAlso x.Contains("|Closed|"))
+                   Assert.DoesNotContain(Shown(f), Function(x) x.StartsWith("RGQ3|"))
                    f.Close()
                End Sub)
     End Sub
@@ -253,7 +253,7 @@ Public Class SalesRegisterTests
         Ui.Run(Sub()
                    Dim m = Admin()
                    Dim f = OpenFrom(Of DcRegister)(m.DCRegisterToolStripMenuItem)
-                   f.txtBc.Text = "S2X"
+                   f.txtBc.Text = "RGX"
                    Assert.True(Validate(f, "txtBc_Validating"))
                    f.txtBc.Text = "HO"
                    Assert.False(Validate(f, "txtBc_Validating"))
