@@ -8,7 +8,10 @@
 ' production (JOBCONVERSION: fbAddTjobPRODUCION, fDGetTJPRODUCTIONVou, fvGetTjobPRODUCTION, fsUpdateJOBPRODUCTION);
 ' rentals (RentIssue, RentReturn through ClassRentalFn: Add_Rental, UPD_Rental, fvGetRenthead, fvGetRentdet,
 ' GetPENDINGRENTAL) and the job issue (JOBISSUE through ClassBillingFn.UpdateJOBISSUE: fsUpdateJOBISSUE, the work of
-' UPD_JOBISSUE) with its print (fvRptJOBISSUE).
+' UPD_JOBISSUE) with its print (fvRptJOBISSUE); job billing (JOBBILL through ClassBillingFn.UpdateJOBBill and
+' RPT_JOBBILL: fsUpdateJOBBill, the work of UPD_JOBILLING, and fvRptJOBbill, the work of RPT_JOBBILL; its pending
+' job's issue lines through ClassReordFn: fvGetPENDINGDCDETAILFORBILLING); Delivery Entry (DispatchUpdater:
+' fvGetDispDet, UpdateDispdet, on the sales bill's sh_dmcod, sh_dmid, sh_dispdt).
 Imports Npgsql
 
 Namespace allaNia.DBService
@@ -456,6 +459,154 @@ Partial Public Class DBService
     Public Function GetPENDINGRENTAL(ByVal TS As String, ByVal Brcod As String) As DataSet
         Return GetDataSet(TS, "select RH_NO, RH_DT, RH_MOB, RH_NAME, RH_AD1, RH_AD2, RH_AD3, Rh_brcod, Rh_brid, Rh_id, Rh_vn from rentsalhead " &
             "where coalesce(rh_flg, 0) = 0 and (@br = '' or rh_brcod = @br) order by rh_dt, rh_id", "br", Trim(Brcod))
+    End Function
+
+    ' ---- job billing ----
+
+    ''' <summary>The lines of delivery (job issue) Id for billing: SD_* with the product's PM_NM and PM_BARCODE.</summary>
+    Public Function fvGetPENDINGDCDETAILFORBILLING(ByVal sC As String, ByVal Id As Double) As DataSet
+        Return GetDataSet(sC, "select SD_PC, PM_BARCODE, PM_NM, SD_QTY, SD_BUN, SD_UN, SD_AMT, SD_LCOST, SD_STID, SD_PMID from dcsaldet left join promas on sd_pmid = pm_id " &
+            "where sd_shid = @id order by sd_slno, sd_id", "id", CLng(Id))
+    End Function
+
+    ''' <summary>
+    ''' Bills the jobs of the TRD_* lines of Orddet (TRD_JOBID: the job, TRD_SHID: its issue) as
+    ''' UPD_JOBILLING does: Billtype 0 numbers the bill on BR_BILLNO (BR_EXPORT for export, Ftyp 2),
+    ''' 1 on BR_TFRNO, else BR_DCNO, with the branch's prefix; SALHEAD/SALDET (type Billtype + 1)
+    ''' take each line, and each job's issue lines (DCSALDET) as lines '55' of no value, releasing
+    ''' their ST_DCQTY; the job is marked billed and its issue converted. A sales bill (0) also
+    ''' gets its payments, add/less and ledger posting. Answers the bill number, or Error and the message.
+    ''' </summary>
+    Public Function fsUpdateJOBBill(ByRef Ts As String, ByVal sCons As String, ByVal DT As String, ByVal Usr As String, ByVal Decpos As Integer, ByVal acpro As String,
+                                    ByVal acebasepro As String, ByVal Incl As Integer, ByVal Orddet As String, ByVal Paydet As String, ByVal Offerdet As String,
+                                    ByVal AddlessDet As String, ByVal wusr As String, ByVal wpwd As String) As String
+        Try
+            Dim B As New XmlData(Ts)
+            Dim Btyp As Integer = B.Int("Billtype")
+            Dim Ftyp As Integer = B.Int("Ftyp")
+            Dim Odis As Double = B.Num("Odis")
+            Dim Br As String = B.Text("Brcod")
+            Dim Bdt As Object = JobDate(DT)
+            Dim Counter As String = If(Btyp = 0, If(Ftyp = 2, "br_export", "br_billno"), If(Btyp = 1, "br_tfrno", "br_dcno"))
+            Using Cn As NpgsqlConnection = Connect(sCons)
+                Using Tr As NpgsqlTransaction = Cn.BeginTransaction()
+                    Dim Brid As Object = Scalar(Cn, "select br_id from brmas where br_cod = @br", "br", Br)
+                    If Brid Is Nothing Then Return "Error Branch " & Br & " not found"
+                    Dim Billno As String = CStr(Scalar(Cn, "update brmas set " & Counter & " = coalesce(" & Counter & ", 0) + 1 where br_cod = @br " &
+                        "returning trim(coalesce(br_prefix, '')) || (" & Counter & ")::bigint::text", "br", Br))
+                    Dim Salid As Long = CLng(Scalar(Cn, "insert into salhead (sh_tc, sh_no, sh_dt, sh_amt, sh_disamt, sh_tax, sh_coi, sh_flg, sh_typ, sh_cashrcvd, sh_usr, sh_brcod, " &
+                        "sh_cucod, sh_baltopay, sh_cramt, sh_srno, sh_sramt, sh_name, sh_rc, sh_ratetyp, sh_ship1, sh_ship2, sh_ship3, sh_ship4, sh_cess, sh_cess2, sh_offerdis, " &
+                        "sh_ordno, sh_orddt, sh_ohid, sh_cuid, sh_brid, sh_add, sh_disper, sh_mobile, sh_rem, sh_jobid) values ('50', @no, @dt, @amt, @dis, @tax, @coi, '', @typ, " &
+                        "@cash, @usr, @br, @cu, @bal, @cramt, @srno, @sramt, @name, @rc, @ratetyp, @s1, @s2, @s3, @s4, @cess, @cess2, @offerdis, @ordno, @orddt, @ohid, " &
+                        "(select ac_id from acmas where ac_cod = @cu), @brid, @add, @odis, @mob, @rem, 1) returning sh_id",
+                        "no", Billno, "dt", Bdt, "amt", B.Num("Tot"), "dis", B.Num("Tdisamt"), "tax", B.Num("Taxamt"), "coi", B.Num("Coiamt"), "typ", Btyp + 1,
+                        "cash", B.Num("CashPaid"), "usr", Trim(Usr), "br", Br, "cu", B.Text("Crcode"), "bal", B.Num("Balancetopay"), "cramt", B.Num("Cramt"), "srno", B.Text("Srno"),
+                        "sramt", B.Num("Sramt"), "name", B.Text("Cuname"), "rc", B.Text("Rc"), "ratetyp", B.Int("RateType"), "s1", B.Text("Ship1"), "s2", B.Text("Ship2"),
+                        "s3", B.Text("Ship3"), "s4", B.Text("Ship4"), "cess", B.Num("Cess"), "cess2", B.Num("Cess2"), "offerdis", B.Num("Offerdis"), "ordno", B.Text("Orderno"),
+                        "orddt", JobDate(B.Text("Orderdate")), "ohid", CLng(B.Num("Ohid")), "brid", Brid, "add", B.Num("Addless"), "odis", Odis, "mob", B.Text("MobileNo"), "rem", B.Text("Remark")))
+                    Dim Post As New Dictionary(Of String, Double)(StringComparer.OrdinalIgnoreCase)
+                    Dim Sl As Integer = 0
+                    For Each L As XmlData In TableRows(Orddet)
+                        Dim Pm As DataTable = Fill(Cn, "select pm_id, pm_cod, coalesce(nullif(pm_un, 0), 1) as pm_un, pm_srt, pm_crt, pm_wrt, pm_hsn, coalesce(pm_saaccod, '') as pm_saaccod " &
+                            "from promas where pm_id = @id", "", New Object() {"id", CLng(L.Num("TRD_PMID"))}).Tables(0)
+                        Dim Bun As Double = If(L.Num("TRD_BUN") = 0, 1, L.Num("TRD_BUN"))
+                        If Pm.Rows.Count = 0 OrElse L.Num("TRD_QTY") + L.Num("TRD_FRQ") = 0 Then Continue For
+                        Dim P As DataRow = Pm.Rows(0)
+                        Dim Pmun As Double = CDbl(P("pm_un"))
+                        Dim Qty As Double = L.Num("TRD_QTY") * Bun
+                        Dim Tax As Double = L.Num("TRD_TAX")
+                        Dim Srate As Double = L.Num("TRD_SRT") / Bun * Pmun
+                        If Btyp = 0 AndAlso Incl = 1 Then Srate = Math.Round(Srate / (100 + Tax) * 100, 2)
+                        Dim Totval As Double = Math.Round(Srate * Qty / Pmun, Decpos)
+                        Dim Idis As Double = Math.Round(Totval * (L.Num("TRD_DIS") + Odis) / 100, Decpos)
+                        Dim Itax As Double = Math.Round((Totval - Idis) * Tax / 100, Decpos)
+                        Dim Cess As Double = Math.Round((Totval - Idis) * L.Num("TRD_CESS") / 100, Decpos)
+                        Dim Cess2 As Double = Math.Round(L.Num("TRD_CESS2") * Qty, Decpos)
+                        Dim Sgst As Double = Math.Round(Itax / 2, Decpos), Cgst As Double = Math.Round(Itax / 2, Decpos), Igst As Double = 0
+                        Itax = Sgst + Cgst
+                        If Ftyp = 2 Then Itax = 0 : Cess = 0 : Cess2 = 0 : Sgst = 0 : Cgst = 0
+                        If Ftyp <> 0 Then Sgst = 0 : Cgst = 0 : Igst = Itax
+                        Dim JobId As Long = CLng(L.Num("TRD_JOBID"))
+                        Sl += 1
+                        Run(Cn, "insert into saldet (sd_brcod, sd_tc, sd_no, sd_dt, sd_pc, sd_pn, sd_typ, sd_shid, sd_stid, sd_qty, sd_srt, sd_mrp, sd_amt, sd_disper, sd_disamt, " &
+                            "sd_stper, sd_taxamt, sd_lcost, sd_un, sd_slno, sd_des, sd_uom, sd_frq, sd_retrate, sd_crt, sd_wrt, sd_hsn, sd_sgstamt, sd_cgstamt, sd_igstamt, sd_cess, " &
+                            "sd_cess2, sd_cessamt, sd_cessamt2, sd_odis, sd_bun, sd_brid, sd_pmid, sd_dcsdid, sd_jobid) values (@br, '50', @no, @dt, @pc, @pn, @typ, @shid, 0, @qty, " &
+                            "@srt, @mrp, @amt, @disper, @disamt, @stper, @tax, @lcost, @un, @sl, @des, @uom, @frq, @ret, @crt, @wrt, @hsn, @sgst, @cgst, @igst, @cess, @cess2, " &
+                            "@cessamt, @cessamt2, @odis, @bun, @brid, @pmid, @sdid, @jobid)",
+                            "br", Br, "no", Billno, "dt", Bdt, "pc", L.Text("TRD_PC"), "pn", L.Text("TRD_NM"), "typ", Btyp + 1, "shid", Salid, "qty", Qty, "srt", Srate,
+                            "mrp", L.Num("TRD_MRP"), "amt", Totval, "disper", L.Num("TRD_DIS"), "disamt", Idis, "stper", Tax, "tax", Itax, "lcost", L.Num("TRD_NRT"), "un", Pmun,
+                            "sl", Sl, "des", L.Text("TRD_DES"), "uom", L.Text("TRD_UOM"), "frq", L.Num("TRD_FRQ") * Bun, "ret", P("pm_srt"), "crt", P("pm_crt"), "wrt", P("pm_wrt"),
+                            "hsn", P("pm_hsn"), "sgst", Sgst, "cgst", Cgst, "igst", Igst, "cess", L.Num("TRD_CESS"), "cess2", L.Num("TRD_CESS2"), "cessamt", Cess, "cessamt2", Cess2,
+                            "odis", Odis, "bun", Bun, "brid", Brid, "pmid", P("pm_id"), "sdid", CLng(L.Num("TRD_SDID")), "jobid", JobId)
+                        Run(Cn, "update stomas set st_dcqty = coalesce(st_dcqty, 0) - d.sd_qty from dcsaldet d where d.sd_jobid = @job and st_id = d.sd_stid and st_brcod = @br", "job", JobId, "br", Br)
+                        Run(Cn, "insert into saldet (sd_brcod, sd_tc, sd_no, sd_dt, sd_pc, sd_pn, sd_typ, sd_shid, sd_stid, sd_qty, sd_srt, sd_mrp, sd_amt, sd_disper, sd_disamt, sd_stper, " &
+                            "sd_taxamt, sd_lcost, sd_un, sd_slno, sd_bun, sd_brid, sd_pmid, sd_bn, sd_combopmid, sd_dcsdid, sd_uom, sd_jobid) select @br, '55', @no, @dt, sd_pc, pm_nm, " &
+                            "@typ, @shid, sd_stid, sd_qty, sd_srt, 0, 0, 0, 0, 0, 0, sd_lcost, pm_un, @sl, sd_bun, @brid, pm_id, '', 0, sd_id, sd_uom, @job " &
+                            "from dcsaldet join promas on sd_pmid = pm_id where sd_jobid = @job order by sd_id",
+                            "br", Br, "no", Billno, "dt", Bdt, "typ", Btyp + 1, "shid", Salid, "sl", Sl, "brid", Brid, "job", JobId)
+                        Run(Cn, "update jobmas set jm_billno = @no, jm_bdt = @dt, jm_flg = 'B' where jm_id = @job", "no", Billno, "dt", Bdt, "job", JobId)
+                        If L.Num("TRD_SHID") <> 0 Then
+                            Run(Cn, "update dcsalhead set sh_conflg = 1 where sh_id = @id", "id", CLng(L.Num("TRD_SHID")))
+                            Run(Cn, "update dcsaldet set sd_conflg = 1 where sd_shid = @id", "id", CLng(L.Num("TRD_SHID")))
+                        End If
+                        Dim Acc As String = CStr(P("pm_saaccod"))
+                        If Not Post.ContainsKey(Acc) Then Post(Acc) = 0
+                        Post(Acc) += Totval - Idis + Itax
+                    Next
+                    If Sl = 0 Then Return "Error No items"
+                    If Btyp = 0 Then SalesPost(Cn, B, Salid, Billno, Br, CLng(Brid), CDate(Bdt), Trim(Usr), Paydet, AddlessDet, Post)
+                    Tr.Commit()
+                    Return Billno
+                End Using
+            End Using
+        Catch ex As Exception
+            Return "Error " & ex.Message
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' The job bill Billno (type Typ) of the branch for its print, as RPT_JOBBILL gives it: its
+    ''' head and billed lines with each line's job, the party and the branch; then the issue
+    ''' lines of the jobs billed under that number, in packs.
+    ''' </summary>
+    Public Function fvRptJOBbill(ByVal sConnStr As String, ByVal Billno As String, ByVal Brcod As String, ByVal Typ As Integer, ByVal wusr As String, ByVal wpwd As String) As DataSet
+        Dim Ds As DataSet = GetDataSet(sConnStr, "select BR_NM, BR_GSTN, SH_NO, SH_DT, SH_CUCOD, SH_NAME, AC_NM, AC_PL, SH_RC, RM_NM, SH_AMT, SH_DISAMT, SH_TAX, SH_COI, " &
+            "coalesce(sh_amt, 0) - coalesce(sh_disamt, 0) + coalesce(sh_tax, 0) + coalesce(sh_coi, 0) as SH_NET, SD_SLNO, JM_NO, JM_DT, JM_LPO, SD_PC, PM_BARCODE, SD_PN, " &
+            "SD_QTY / coalesce(nullif(SD_BUN, 0), 1) as SD_QTY, SD_SRT, SD_AMT, SD_DISAMT, SD_STPER, SD_TAXAMT, SD_HSN from salhead join brmas on br_id = sh_brid " &
+            "join saldet on sd_shid = sh_id join jobmas on sd_jobid = jm_id join promas on sd_pmid = pm_id left join repmas on sh_rc = rm_cod left join acmas on sh_cuid = ac_id " &
+            "where sh_no = @no and sh_typ = @typ and sh_tc = '50' and sd_tc = '50' and sh_brcod = @br order by sd_slno",
+            "no", Trim(Billno), "typ", Typ, "br", Trim(Brcod))
+        Dim Iss As DataSet = GetDataSet(sConnStr, "select JM_NO, JM_DT, JM_ID, JM_DES, JM_BILLNO, JM_BDT, AC_NM, JM_QTY, SD_PC, PM_BARCODE, SD_PN, SD_UOM, " &
+            "SD_QTY / coalesce(nullif(SD_BUN, 0), 1) as SD_QTY, SD_BUN as PACK from jobmas join acmas on jm_acid = ac_id join dcsaldet on jm_id = sd_jobid " &
+            "join promas on sd_pmid = pm_id where jm_billno = @no and jm_brcod = @br order by jm_dt, jm_no, jm_id, sd_id", "no", Trim(Billno), "br", Trim(Brcod))
+        Dim T As DataTable = Iss.Tables(0)
+        Iss.Tables.Remove(T)
+        T.TableName = "Table1"
+        Ds.Tables.Add(T)
+        Return Ds
+    End Function
+
+    ' ---- delivery entry ----
+
+    ''' <summary>
+    ''' The sales bills of the branch dated dtf to dtt (yyyy-MM-dd) for Delivery Entry, with who
+    ''' delivered them (DM_NM, SH_DMCOD) and when (SH_DISPDT): Opt 1 those not yet delivered, 2
+    ''' those delivered, 0 all.
+    ''' </summary>
+    Public Function fvGetDispDet(ByVal sCons As String, ByVal dtf As String, ByVal dtt As String, ByVal brcod As String, ByVal Opt As Integer,
+                                 ByVal wusr As String, ByVal wpwd As String) As DataSet
+        Return GetDataSet(sCons, "select SH_DT, SH_NO, coalesce(nullif(sh_name, ''), ac_nm) as SH_NAME, " &
+            "coalesce(sh_amt, 0) - coalesce(sh_disamt, 0) + coalesce(sh_tax, 0) + coalesce(sh_cess, 0) + coalesce(sh_coi, 0) as SH_TOT, SH_ID, DM_NM, SH_DMCOD, SH_DISPDT " &
+            "from salhead left join acmas on sh_cuid = ac_id left join delmas on sh_dmid = dm_id " &
+            "where sh_brcod = @br and sh_dt >= @dtf::date and sh_dt < @dtt::date + 1 and coalesce(sh_flg, '') <> 'C' " &
+            "and (@opt = 0 or (@opt = 1) = (coalesce(sh_dmcod, '') = '')) order by sh_dt, sh_id",
+            "br", Trim(brcod), "dtf", Trim(dtf), "dtt", Trim(dtt), "opt", Opt)
+    End Function
+
+    ''' <summary>Records that bill shid was delivered by Dmcod (Dmid), now; answers "1", or "0" when there is no such bill.</summary>
+    Public Function UpdateDispdet(ByVal Scon As String, ByVal shid As Double, ByVal Dmcod As String, ByVal Dmid As Double, ByVal wusr As String, ByVal wpwd As String) As String
+        Return If(Execute(Scon, "update salhead set sh_dmcod = @cod, sh_dmid = @dmid, sh_dispdt = localtimestamp(0) where sh_id = @id",
+            "cod", Trim(Dmcod), "dmid", CLng(Dmid), "id", CLng(shid)) > 0, "1", "0")
     End Function
 
     ' ---- job issue ----

@@ -159,24 +159,24 @@ Public Class DispatchUpdater
         Dgvdis.Columns("Party").Width = 200
         Dgvdis.Columns("DispatchedBy").Width = 200
         Dgvdis.Columns("Amount").Width = 100
-        Dgvdis.Columns("Dispdt").Width = 120
-        Dgvdis.Columns("Dispdt").HeaderText = "Dispatched Time"
+        Dgvdis.Columns("DISPDT").Width = 120
+        Dgvdis.Columns("DISPDT").HeaderText = "Dispatched Time"
         Dgvdis.Columns("Amount").HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleRight
         Dgvdis.Columns("Amount").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
-        Dgvdis.Columns("id").Visible = False
-        Dgvdis.Columns("dmcod").Visible = False
+        Dgvdis.Columns("Id").Visible = False
+        Dgvdis.Columns("Dmcod").Visible = False
     End Sub
 
     Private Sub BtnUPdate_Click(sender As Object, e As EventArgs) Handles BtnUPdate.Click
         ' Works on the grid's current row. It sends the code and the id that TxtDespby_Validating
         ' placed in TxtDmCod.
-        Dim Flag As String = DbService1.UpdateDispdet(m_Constring, rnull(Dgvdis.Rows(Dgvdis.CurrentRow.Index).Cells("id").Value), TxtDmCod.Text, Val(TxtDmCod.Tag), "YOUR_SERVICE_USER", "YOUR_SERVICE_PASSWORD")
+        Dim Flag As String = DbService1.UpdateDispdet(m_Constring, rnull(Dgvdis.Rows(Dgvdis.CurrentRow.Index).Cells("Id").Value), TxtDmCod.Text, Val(TxtDmCod.Tag), "YOUR_SERVICE_USER", "YOUR_SERVICE_PASSWORD")
         ' Only the reply "1" updates the grid, and it does so locally without reloading from the
         ' service.
         If Flag = "1" Then
-            Dgvdis.Rows(Dgvdis.CurrentRow.Index).Cells("dispatchedby").Value = TxtDespby.Text
+            Dgvdis.Rows(Dgvdis.CurrentRow.Index).Cells("DispatchedBy").Value = TxtDespby.Text
             ' This time comes from the client clock.
-            Dgvdis.Rows(Dgvdis.CurrentRow.Index).Cells("dispdt").Value = Format(Date.Now, "dd/MM/yyyy hh:mm")
+            Dgvdis.Rows(Dgvdis.CurrentRow.Index).Cells("DISPDT").Value = Format(Date.Now, "dd/MM/yyyy hh:mm")
             Dgvdis.Focus()
         End If
     End Sub

@@ -231,7 +231,7 @@ Partial Public Class JOBBILL
             .Item("PAY_COD").Width = 70
             .Item("PAY_COD").HeaderText = "Code"
             .Item("PAY_COD").DisplayIndex = 0
-            .Item("PAY_cod").ReadOnly = True
+            .Item("PAY_COD").ReadOnly = True
 
             .Item("PAY_NM").Width = 150
             .Item("PAY_NM").HeaderText = "Description"
@@ -332,16 +332,16 @@ Partial Public Class JOBBILL
             dg.Rows.Add(Module1.RnullS(row("jm_no")), Format(row("jm_DT"), "dd/MM/yyyy"), Module1.rnull(row("jm_ID")), Module1.RnullS(row("jm_des")), Module1.rnull(row("jm_qty")) _
                         , Module1.RnullS(row("jm_LPO")), Format(row("jm_lpodt"), "yyyy-MM-dd"), Module1.RnullS(row("jm_rmcod")), Module1.RnullS(row("jm_pmcod")), Module1.rnull(row("jm_pmid")), Module1.rnull(row("SH_ID")), Module1.rnull(row("JM_RATE")))
         Next
-        DgvPend.DataSource = dg
         c = New DataColumn("Sel")
         c.DataType = System.Type.GetType("System.Boolean")
         c.DefaultValue = False
         dg.Columns.Add(c)
+        DgvPend.DataSource = dg
         DgvPend.EnableHeadersVisualStyles = False
         DgvPend.ColumnHeadersDefaultCellStyle.BackColor = Color.DarkSlateGray
         DgvPend.ColumnHeadersDefaultCellStyle.ForeColor = Color.White
         With DgvPend.Columns
-            .Item("id").Visible = False
+            .Item("Id").Visible = False
             .Item("PMCOD").Visible = False
             .Item("PMID").Visible = False
             .Item("RC").Visible = False

@@ -37,6 +37,9 @@ Partial Public Class JOBBILL
         Next
         ' om_typ picks the offer kind: 0 fixed amount, 1 percent discount, 2 free product, and any
         ' other value a fixed rate.
+        For Each C As String In New String() {"Description", "qty", "Amount", "OM_ID", "oe_pmcod", "om_name", "om_pmcod", "om_amt", "om_qty", "om_dis", "om_typ", "oe_qty", "oe_srt"}
+            If Not OfferDt3.Columns.Contains(C) Then OfferDt3.Columns.Add(New DataColumn(C, GetType(String)))
+        Next
         For Each dr As DataRow In OfferDt2.Rows
             ProName = ""
             ProType = ""
@@ -140,8 +143,8 @@ Partial Public Class JOBBILL
             If DgvPend.Rows(R).Cells("Sel").Value = True Then
                 ' With several rows selected, the header order number and date come from the last
                 ' selected row.
-                txtorderno.Text = RnullS(DgvPend.Rows(R).Cells("LPONO").Value)
-                DtpOrdt.Text = Rnulld(DgvPend.Rows(R).Cells("LPODATE").Value)
+                txtorderno.Text = RnullS(DgvPend.Rows(R).Cells("LpoNo").Value)
+                DtpOrdt.Value = Rnulld(DgvPend.Rows(R).Cells("LpoDate").Value)
                 ' A blank RC keeps the value already in TxtRc.
                 If Trim(RnullS(DgvPend.Rows(R).Cells("RC").Value)) <> "" Then
                     TxtRc.Text = RnullS(DgvPend.Rows(R).Cells("RC").Value)

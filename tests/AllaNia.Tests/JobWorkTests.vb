@@ -1,0 +1,111 @@
+Imports allaNia
+
+''' <summary>Job work (Inventory > Job Work: job billing, outward, production), location issue and return, and
+''' delivery entry. Codes start with JW2.</summary>
+Public Class JobWorkTests
+    Private Shared Sub Exec(ParamArray sqls() As String)
+        Dim Srv As New DBService.DBService With {.Url = m_URL}
+        For Each s In sqls
+            Assert.True(Srv.fbUPDAquery(m_Constring, s, "", ""), s)
+        Next
+    End Sub
+
+    ''' <summary>A product of the tests' own (sold to the sales account SALES), with qty in stock at HO when qty is given.</summary>
+    Private Shared Sub Product(code As String, name As String, rate As Double, Optional qty As Double = 0)
+        Account("SALES", "SALES ACCOUNT", "SA")
+        Exec("insert into promas (pm_cod, pm_nm, pm_un, pm_srt, pm_saaccod) select '" & code & "', '" & name & "', 1, " & rate & ", 'SALES' where not exists (select 1 from promas where pm_cod = '" & code & "')")
+        If qty <> 0 Then Exec("insert into stomas (st_cod, st_pmid, st_brcod, st_qty, st_nrt, st_srt, st_mrp, st_dt) select pm_cod, pm_id, 'HO', " & qty & ", 5, " & rate & ", " & rate & ", now() from promas where pm_cod = '" & code & "'")
+    End Sub
+
+    ''' <summary>Job jobno of party C001 at HO (two of JW2JOB at 150), with 3 of JW2MAT issued to it through the job issue.</summary>
+    Private Shared Function IssuedJob(jobno As String) As Long
+        Product("JW2JOB", "FRAME WORK", 150)
+        Product("JW2MAT", "FRAME WOOD", 20, 10)
+        Exec("insert into jobmas (jm_no, jm_dt, jm_accod, jm_acid, jm_lpodt, jm_des, jm_qty, jm_rate, jm_brcod, jm_brid, jm_pmcod, jm_pmid, jm_usr) " &
+             "select '" & jobno & "', now(), 'C001', ac_id, now(), 'FRAME WORK', 2, 150, 'HO', br_id, pm_cod, pm_id, 'ADMIN' from acmas, promas, brmas where ac_cod = 'C001' and pm_cod = 'JW2JOB' and br_cod = 'HO'")
+        Dim id = CLng(Q("select jm_id from jobmas where jm_no = '" & jobno & "'").Rows(0)(0))
+        Dim t As New DataTable("Table")
+        For Each c In {"TRD_PC", "PM_NM", "TRD_QTY", "TRD_BUN", "TRD_SRT", "TRD_TOT", "TRD_PMID", "TRD_STID"}
+            t.Columns.Add(c, GetType(String))
+        Next
+        t.Rows.Add("JW2MAT", "FRAME WOOD", 3, 1, 20, 60, Q("select pm_id from promas where pm_cod = 'JW2MAT'").Rows(0)(0), 0)
+        Dim w As New IO.StringWriter
+        t.WriteXml(w)
+        Dim err = ""
+        Call New ClassBillingFn().UpdateJOBISSUE(New ClassBilling With {.JobNo = jobno, .JobId = id, .Brcod = "HO", .Crcode = "C001", .BillDate = m_Date, .Orddet = w.ToString()}, err)
+        Assert.Equal("", err)
+        Return id
+    End Function
+
+    <Fact>
+    Public Sub A_job_bill_bills_the_ticked_issued_job_and_prints_it()
+        Ui.Run(Sub()
+                   Dim m = T2.Admin()
+                   Dim id = IssuedJob("JW2-B1")
+                   Dim dcqty = CDbl(Q("select sum(st_dcqty) from stomas where st_cod = 'JW2MAT'").Rows(0)(0))
+                   m.JobBillingToolStripMenuItem.PerformClick()
+                   Dim b = m.MdiChildren.OfType(Of JOBBILL)().Last()
+                   b.TxtRc.Text = "R01"
+                   b.TxtCrCode.Text = "C001"
+                   Assert.False(Validate(b, "TxtCrCode_Validating"))
+                   b.CmdCust.PerformClick()
+                   Dim row = b.DgvPend.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("JobNo").Value) = "JW2-B1")
+                   row.Cells("Sel").Value = True
+                   b.BtnPexit.PerformClick()
+                   Assert.Equal(300.0, Val(b.LblNet.Text))
+                   b.ChkPrint.Checked = False
+                   Ui.CloseModalForms = True
+                   Try
+                       b.BtnPrint.PerformClick()
+                   Finally
+                       Ui.CloseModalForms = False
+                   End Try
+                   Dim job = Q("select jm_flg, jm_billno from jobmas where jm_id = " & id).Rows(0)
+                   Assert.Equal("B", CStr(job("jm_flg")))
+                   Dim bill = CStr(job("jm_billno"))
+                   Assert.Equal(300.0, CDbl(Q("select sh_amt from salhead where sh_no = '" & bill & "' and sh_brcod = 'HO' and sh_jobid = 1").Rows(0)(0)))
+                   ' The issued wood goes with the bill (a line of no value) and leaves the delivered stock.
+                   Assert.Equal(3.0, CDbl(Q("select sd_qty from saldet where sd_no = '" & bill & "' and sd_tc = '55' and sd_pc = 'JW2MAT'").Rows(0)(0)))
+                   Assert.Equal(dcqty - 3, CDbl(Q("select sum(st_dcqty) from stomas where st_cod = 'JW2MAT'").Rows(0)(0)))
+                   ' Its print shows the bill with the job.
+                   Ui.Until(Function() Ui.Open(Of Rpt_Viewer)() IsNot Nothing)
+                   Dim v = Ui.Open(Of Rpt_Viewer)()
+                   Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "jobbill-" & Guid.NewGuid().ToString("N") & ".pdf")
+                   Ui.SaveAs = file
+                   v.CrptV.Controls.OfType(Of ToolStrip)().First().Items.Cast(Of ToolStripItem)().First(Function(i) i.Text = "Export").PerformClick()
+                   Ui.Until(Function() IO.File.Exists(file))
+                   Assert.Contains("JW2-B1", IO.File.ReadAllText(file, Text.Encoding.ASCII))
+                   v.Close()
+                   b.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Delivery_entry_records_who_delivered_a_pending_bill()
+        Ui.Run(Sub()
+                   Dim m = T2.Admin()
+                   Exec("delete from salhead where sh_no = 'JW2D1'", "insert into delmas (dm_cod, dm_nm) select 'JW2DM', 'VINOD' where not exists (select 1 from delmas where dm_cod = 'JW2DM')",
+                        "insert into salhead (sh_no, sh_brcod, sh_brid, sh_dt, sh_tc, sh_typ, sh_cucod, sh_name, sh_amt) select 'JW2D1', 'HO', br_id, '" & Format(m_Date, "yyyy-MM-dd") & "', '50', 1, 'C001', 'JW2 PARTY', 75 from brmas where br_cod = 'HO'")
+                   m.DeliveryEntryToolStripMenuItem.PerformClick()
+                   Dim f = m.MdiChildren.OfType(Of DispatchUpdater)().Last()
+                   f.DtpDtf.Value = m_Date
+                   f.DtpTo.Value = m_Date
+                   f.RdPeding.Checked = True
+                   f.BtnGenerate.PerformClick()
+                   Dim row = f.Dgvdis.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("BillNo").Value) = "JW2D1")
+                   Assert.Equal("JW2 PARTY", CStr(row.Cells("Party").Value))
+                   f.Dgvdis.CurrentCell = row.Cells("BillNo")
+                   f.TxtDespby.Text = "VINOD|JW2DM"
+                   Assert.False(Validate(f, "TxtDespby_Validating"))
+                   f.BtnUPdate.PerformClick()
+                   Assert.Equal("VINOD", CStr(row.Cells("DispatchedBy").Value))
+                   Dim h = Q("select sh_dmcod, sh_dispdt from salhead where sh_no = 'JW2D1'").Rows(0)
+                   Assert.Equal("JW2DM", CStr(h("sh_dmcod")))
+                   Assert.False(IsDBNull(h("sh_dispdt")))
+                   ' Delivered, it is no longer pending.
+                   f.BtnGenerate.PerformClick()
+                   Assert.DoesNotContain(f.Dgvdis.Rows.Cast(Of DataGridViewRow)(), Function(r) CStr(r.Cells("BillNo").Value) = "JW2D1")
+                   f.Close()
+               End Sub)
+    End Sub
+End Class
