@@ -295,6 +295,31 @@ Partial Public Class DBService
         End Try
     End Function
 
+    ''' <summary>
+    ''' The job stock of party Sucod in product code at the branch, row by row (each job inward or
+    ''' production row, ST_ID), with what is left of it after the updated job outwards and
+    ''' productions taken from it: ST_VN, ST_DT, ST_QTY, ST_RN (the inward's reference), ST_BDT.
+    ''' Rows with nothing left are not shown, unless it is row id.
+    ''' </summary>
+    Public Function fvGetStockforProduction(ByVal sCons As String, ByVal code As String, ByVal Sucod As String, ByVal id As Double, ByVal brcod As String,
+                                            ByVal wusr As String, ByVal wpwd As String) As DataSet
+        Return GetDataSet(sCons, "select * from (select s.ST_VN, s.ST_DT, s.st_qty - coalesce((select sum(jod_qty) from joboutwarddet join joboutwardhead on jod_hid = joh_id " &
+            "where jod_stid = s.st_id and joh_flg = 'U'), 0) - coalesce((select sum(jpd_qty) from jobproductiondet join jobproductionhead on jpd_hid = jph_id " &
+            "where jpd_stid = s.st_id and jph_flg = 'U'), 0) as ST_QTY, jh_rn as ST_RN, jh_bdt as ST_BDT, s.ST_ID from jobstomas s " &
+            "left join jobinwardhead on s.st_typ = 'JI' and jh_vn = s.st_vn and jh_brcod = s.st_brcod " &
+            "where s.st_cod = @cod and s.st_sucod = @su and s.st_brcod = @br and s.st_typ in ('JI', 'JP')) x where ST_QTY > 0 or ST_ID = @id order by ST_DT, ST_ID",
+            "cod", Trim(code), "su", Trim(Sucod), "br", Trim(brcod), "id", CLng(id))
+    End Function
+
+    ''' <summary>The job outward Billno of the branch for its print: the party, each line with its product, the branch.</summary>
+    Public Function fvRptJOBOUTWARD(ByVal sConnStr As String, ByVal Billno As String, ByVal BRCOD As String) As DataSet
+        Dim Vn As Double
+        Double.TryParse(Trim(Billno), Vn)
+        Return GetDataSet(sConnStr, "select BR_NM, JOH_VN, JOH_DT, JOH_SUCOD, AC_NM, JOD_SNO, JOD_PMCOD, PM_NM, JOD_QTY, JOD_RATE, JOD_TOT, JOD_PURITY, JOH_TOT " &
+            "from joboutwardhead join joboutwarddet on jod_hid = joh_id left join acmas on joh_sucod = ac_cod left join promas on jod_pmcod = pm_cod " &
+            "left join brmas on br_cod = joh_brcod where joh_vn = @vn and joh_brcod = @br order by jod_sno", "vn", Vn, "br", Trim(BRCOD))
+    End Function
+
     ' ---- job production ----
 
     ''' <summary>The next job production number of the branch.</summary>

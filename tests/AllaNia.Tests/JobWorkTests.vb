@@ -80,6 +80,59 @@ Public Class JobWorkTests
                End Sub)
     End Sub
 
+    ''' <summary>Qty of product taken in from party C001 by a job inward (saved and updated through the program's ClassGRctFn); the id of its job stock row.</summary>
+    Private Shared Function JobInward(product As String, qty As Double) As Long
+        Dim t As New DataTable("Table")
+        For Each c In {"JD_SNO", "JD_PMCOD", "JD_QTY", "JD_RATE", "JD_TOT", "JD_PMID", "JD_PURITY"}
+            t.Columns.Add(c, GetType(String))
+        Next
+        t.Rows.Add(1, product, qty, 0, 0, Q("select pm_id from promas where pm_cod = '" & product & "'").Rows(0)(0), 0)
+        Dim w As New IO.StringWriter
+        t.WriteXml(w)
+        Dim Fn As New ClassGRctFn
+        Dim g As New ClassGRct With {.Trhbc = "HO", .Trhvn = Fn.GetJobInwardVouno("HO"), .Trhsucod = "C001", .Trhbilldt = m_Date, .Trhbillno = "JW2DC", .Tdet = w.ToString()}
+        Fn.InsertJobinward(g)
+        Fn.UpdateJOBINWARD(g)
+        Return CLng(Q("select max(st_id) from jobstomas where st_typ = 'JI' and st_cod = '" & product & "'").Rows(0)(0))
+    End Function
+
+    <Fact>
+    Public Sub Job_outward_gives_back_the_job_stock_picked_in_its_stock_grid()
+        Ui.Run(Sub()
+                   Dim m = T2.Admin()
+                   Product("JW2GOLD", "PARTY GOLD", 0)
+                   Dim stid = JobInward("JW2GOLD", 10)
+                   m.JobOutwardToolStripMenuItem.PerformClick()
+                   Dim f = m.MdiChildren.OfType(Of JOBOUTWARD)().Last()
+                   f.txtSupCode.Text = "C001"
+                   Assert.False(Validate(f, "txtSupCode_Validating"))
+                   f.KtFlex1.Focus()
+                   Application.DoEvents()
+                   T2.Cell(f.KtFlex1, 1, 1, "JW2GOLD")
+                   Assert.Equal("PARTY GOLD", f.KtFlex1.get_TextMatrix(1, 2))
+                   T2.Cell(f.KtFlex1, 1, 3, "4")
+                   Dim row = f.DgStock.Rows.Cast(Of DataGridViewRow)().First(Function(r) CLng(Val(r.Cells("st_id").Value)) = stid)
+                   Assert.Equal(10.0, Val(row.Cells("ST_QTY").Value))
+                   f.DgStock.CurrentCell = row.Cells("ST_VN")
+                   Handler(f, "DgStock_KeyDown", f.DgStock, New KeyEventArgs(Keys.Enter))
+                   Assert.Equal(stid, CLng(Val(f.KtFlex1.get_TextMatrix(1, 8))))
+                   Ui.AnswerYes = True
+                   Try
+                       f.BtnUpdate.PerformClick()
+                   Finally
+                       Ui.AnswerYes = False
+                   End Try
+                   Assert.Equal(-4.0, CDbl(Q("select sum(st_qty) from jobstomas where st_typ = 'JO' and st_cod = 'JW2GOLD'").Rows(0)(0)))
+                   ' The next outward's stock grid shows what is left of that inward.
+                   f.txtSupCode.Text = "C001"
+                   Assert.False(Validate(f, "txtSupCode_Validating"))
+                   T2.Cell(f.KtFlex1, 1, 1, "JW2GOLD")
+                   T2.Cell(f.KtFlex1, 1, 3, "1")
+                   Assert.Equal(6.0, Val(f.DgStock.Rows.Cast(Of DataGridViewRow)().First(Function(r) CLng(Val(r.Cells("st_id").Value)) = stid).Cells("ST_QTY").Value))
+                   CloseAll()
+               End Sub)
+    End Sub
+
     <Fact>
     Public Sub Delivery_entry_records_who_delivered_a_pending_bill()
         Ui.Run(Sub()
