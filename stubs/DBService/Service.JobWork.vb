@@ -329,7 +329,7 @@ Partial Public Class DBService
         End Using
     End Function
 
-    ''' <summary>Saves the job production of Ts (ClassGRct) making product Pmcod (Pmid) from the JPD_* lines of Orddet, replacing one of that number; answers its number, 0 when nothing was saved.</summary>
+    ''' <summary>Saves the job production of Ts (ClassGRct) making the JPD_* lines of Orddet out of the From product Pmcod (Pmid), replacing one of that number; answers its number, 0 when nothing was saved.</summary>
     Public Function fbAddTjobPRODUCION(ByVal Ts As String, ByVal sCons As String, ByVal Pmcod As String, ByVal Pmid As Double, ByVal Orddet As String,
                                        ByVal wusr As String, ByVal wpwd As String) As Double
         Try
@@ -370,8 +370,9 @@ Partial Public Class DBService
 
     ''' <summary>
     ''' Moves the saved job production (Trhvn of branch Trhbc in Ts) in the job stock, in place of
-    ''' what an earlier update of it moved: its lines go out, and product PMCOD (PMID) comes in
-    ''' with their quantity and added quantity (JPD_QTY + JPD_AQTY). Answers the message, its
+    ''' what an earlier update of it moved: for each line, its quantity (JPD_QTY) of the From
+    ''' product PMCOD (PMID) goes out of the party's job stock row JPD_STID, and the line's product
+    ''' comes in with its quantity and added quantity (JPD_QTY + JPD_AQTY). Answers the message, its
     ''' voucher number from the 27th character (JOBCONVERSION shows that part).
     ''' </summary>
     Public Function fsUpdateJOBPRODUCTION(ByVal Ts As String, ByVal sCons As String, ByVal PMCOD As String, ByVal PMID As Double, ByVal Usr As String, ByVal Decpos As Integer,
@@ -387,13 +388,13 @@ Partial Public Class DBService
                     End If
                     Run(Cn, "delete from jobstomas where st_typ = 'JP' and st_vn = @vn and st_brcod = @br", "vn", Vn, "br", Br)
                     Run(Cn, "insert into jobstomas (st_cod, st_pmid, st_brcod, st_dt, st_vn, st_typ, st_sucod, st_qty, st_prt, st_purity) " &
-                        "select jpd_pmcod, jpd_pmid, jpd_brcod, coalesce(jph_dt, @dt), jpd_vn, 'JP', coalesce(s.st_sucod, jph_sucod), -jpd_qty, jpd_rate, jpd_purity " &
+                        "select @pmcod, @pmid, jpd_brcod, coalesce(jph_dt, @dt), jpd_vn, 'JP', coalesce(s.st_sucod, jph_sucod), -jpd_qty, s.st_prt, s.st_purity " &
                         "from jobproductiondet join jobproductionhead on jpd_hid = jph_id left join jobstomas s on s.st_id = jpd_stid where jpd_vn = @vn and jpd_brcod = @br",
-                        "dt", JobDate(Dt), "vn", Vn, "br", Br)
-                    Run(Cn, "insert into jobstomas (st_cod, st_pmid, st_brcod, st_dt, st_vn, st_typ, st_sucod, st_qty, st_prt) " &
-                        "select @pmcod, @pmid, jph_brcod, coalesce(jph_dt, @dt), jph_vn, 'JP', jph_sucod, " &
-                        "(select coalesce(sum(coalesce(jpd_qty, 0) + coalesce(jpd_aqty, 0)), 0) from jobproductiondet where jpd_hid = jph_id), 0 " &
-                        "from jobproductionhead where jph_vn = @vn and jph_brcod = @br", "pmcod", Trim(PMCOD), "pmid", PMID, "dt", JobDate(Dt), "vn", Vn, "br", Br)
+                        "pmcod", Trim(PMCOD), "pmid", PMID, "dt", JobDate(Dt), "vn", Vn, "br", Br)
+                    Run(Cn, "insert into jobstomas (st_cod, st_pmid, st_brcod, st_dt, st_vn, st_typ, st_sucod, st_qty, st_prt, st_purity) " &
+                        "select jpd_pmcod, jpd_pmid, jpd_brcod, coalesce(jph_dt, @dt), jpd_vn, 'JP', coalesce(s.st_sucod, jph_sucod), coalesce(jpd_qty, 0) + coalesce(jpd_aqty, 0), " &
+                        "jpd_rate, jpd_purity from jobproductiondet join jobproductionhead on jpd_hid = jph_id left join jobstomas s on s.st_id = jpd_stid " &
+                        "where jpd_vn = @vn and jpd_brcod = @br", "dt", JobDate(Dt), "vn", Vn, "br", Br)
                     Tr.Commit()
                 End Using
             End Using

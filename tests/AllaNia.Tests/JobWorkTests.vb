@@ -134,6 +134,60 @@ Public Class JobWorkTests
     End Sub
 
     <Fact>
+    Public Sub Production_makes_the_lines_out_of_the_from_product_picked_in_its_stock_grid()
+        Ui.Run(Sub()
+                   Dim m = T2.Admin()
+                   Product("JW2BAR", "PARTY BAR", 0)
+                   Product("JW2RING", "RING", 0)
+                   Exec("update promas set pm_inv = 3 where pm_cod = 'JW2BAR'")
+                   Dim stid = JobInward("JW2BAR", 20)
+                   m.ProductionToolStripMenuItem.PerformClick()
+                   Dim f = m.MdiChildren.OfType(Of JOBCONVERSION)().Last()
+                   f.txtSupCode.Text = "C001"
+                   Assert.False(Validate(f, "txtSupCode_Validating"))
+                   f.TxtFromCode.Text = "JW2BAR"
+                   Assert.False(Validate(f, "TxtFromCode_Validating"))
+                   f.KtFlex1.Focus()
+                   Application.DoEvents()
+                   f.KtFlex1.set_TextMatrix(1, 1, "JW2RING")
+                   f.KtFlex1.set_TextMatrix(1, 2, "RING")
+                   f.KtFlex1.set_TextMatrix(1, 6, Q("select pm_id from promas where pm_cod = 'JW2RING'").Rows(0)(0).ToString())
+                   f.KtFlex1.set_TextMatrix(1, 8, "1")
+                   T2.Cell(f.KtFlex1, 1, 3, "5")
+                   ' The quantity opens the stock grid on the party's bar, as the grid's validation does.
+                   Handler(f, "KtFlex1_KtValidate", f.KtFlex1, EventArgs.Empty)
+                   Dim row = f.DgStock.Rows.Cast(Of DataGridViewRow)().First(Function(r) CLng(Val(r.Cells("ST_ID").Value)) = stid)
+                   f.DgStock.CurrentCell = row.Cells("ST_VN")
+                   Handler(f, "DgStock_KeyDown", f.DgStock, New KeyEventArgs(Keys.Enter))
+                   Ui.AnswerYes = True
+                   Try
+                       f.BtnUpdate.PerformClick()
+                   Finally
+                       Ui.AnswerYes = False
+                   End Try
+                   Assert.Equal(-5.0, CDbl(Q("select sum(st_qty) from jobstomas where st_typ = 'JP' and st_cod = 'JW2BAR'").Rows(0)(0)))
+                   Assert.Equal(6.0, CDbl(Q("select sum(st_qty) from jobstomas where st_typ = 'JP' and st_cod = 'JW2RING' and st_sucod = 'C001'").Rows(0)(0)))
+                   CloseAll()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Production_without_a_from_code_is_not_saved()
+        Ui.Run(Sub()
+                   Dim m = T2.Admin()
+                   m.ProductionToolStripMenuItem.PerformClick()
+                   Dim f = m.MdiChildren.OfType(Of JOBCONVERSION)().Last()
+                   Dim vn = f.txtVouNo.Text
+                   f.txtSupCode.Text = "C001"
+                   f.TxtFromCode.Text = ""
+                   f.Btnsave.PerformClick()
+                   Assert.Equal("From code not entered", Ui.LastMessage())
+                   Assert.Equal(0, Q("select * from jobproductionhead where jph_vn = " & Val(vn) & " and jph_brcod = 'HO'").Rows.Count)
+                   CloseAll()
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub Delivery_entry_records_who_delivered_a_pending_bill()
         Ui.Run(Sub()
                    Dim m = T2.Admin()

@@ -54,15 +54,15 @@ Partial Public Class JOBCONVERSION
             .Item("ST_DT").Width = 80
             .Item("ST_DT").HeaderText = "Date"
             .Item("ST_DT").DisplayIndex = 1
-            .Item("ST_Dt").ReadOnly = True
+            .Item("ST_DT").ReadOnly = True
 
-            .Item("st_qty").Width = 100
-            .Item("st_qty").HeaderText = ".Qty"
-            .Item("st_qty").DisplayIndex = 2
-            .Item("st_qty").ReadOnly = True
-            .Item("st_qty").HeaderCell.Style.Alignment = DataGridViewContentAlignment.BottomRight
-            .Item("st_qty").DefaultCellStyle.Alignment = DataGridViewContentAlignment.BottomRight
-            .Item("st_qty").DefaultCellStyle.Format = "N" & Trim(Str(m_Iqtypos))
+            .Item("ST_QTY").Width = 100
+            .Item("ST_QTY").HeaderText = ".Qty"
+            .Item("ST_QTY").DisplayIndex = 2
+            .Item("ST_QTY").ReadOnly = True
+            .Item("ST_QTY").HeaderCell.Style.Alignment = DataGridViewContentAlignment.BottomRight
+            .Item("ST_QTY").DefaultCellStyle.Alignment = DataGridViewContentAlignment.BottomRight
+            .Item("ST_QTY").DefaultCellStyle.Format = "N" & Trim(Str(m_Iqtypos))
 
             .Item("ST_RN").Width = 100
             .Item("ST_RN").HeaderText = "DC No."
@@ -282,7 +282,7 @@ Partial Public Class JOBCONVERSION
 
     Private Sub DgStock_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DgStock.KeyDown
         If e.KeyCode = Keys.Enter Then
-            Stid = rnull(Me.DgStock.Rows(DgStock.CurrentRow.Index).Cells("st_id").Value)
+            Stid = rnull(Me.DgStock.Rows(DgStock.CurrentRow.Index).Cells("ST_ID").Value)
             ' Column 9 of the entry line holds the chosen batch id.
             KtFlex1.set_TextMatrix(KtFlex1.Row, 9, CStr(Stid))
 
