@@ -635,6 +635,140 @@ Partial Public Class DBService
             "cod", Trim(Dmcod), "dmid", CLng(Dmid), "id", CLng(shid)) > 0, "1", "0")
     End Function
 
+    ' ---- location issue and return ----
+
+    ''' <summary>The highest location issue number of the branch (0 when none).</summary>
+    Public Function fvGetLastlocissueVou(ByVal sCons As String, ByVal Brcod As String) As Double
+        Using Cn As NpgsqlConnection = Connect(sCons)
+            Return CDbl(Scalar(Cn, "select coalesce(max(lh_vn), 0)::float8 from locissuehead where lh_brcod = @br", "br", Trim(Brcod)))
+        End Using
+    End Function
+
+    ''' <summary>
+    ''' Saves location issue Vn of the branch (0, or a number already taken when not editing
+    ''' (Edit 0): the next) to location Locno with rep Rc, dated Bdt, with the lines of Orddet
+    ''' (Table rows LD_SNO, LD_PMCOD, LD_PMID, LD_QTY). One already updated is not changed. Answers its number, 0 when nothing was saved.
+    ''' </summary>
+    Public Function fbAddLOCISSUE(ByVal Vn As Double, ByVal sCons As String, ByVal Orddet As String, ByVal Locno As String, ByVal Rc As String, ByVal Bdt As String,
+                                  ByVal Brcod As String, ByVal Edit As Integer, ByVal wusr As String, ByVal wpwd As String) As Double
+        Try
+            Using Cn As NpgsqlConnection = Connect(sCons)
+                Using Tr As NpgsqlTransaction = Cn.BeginTransaction()
+                    Dim Br As String = Trim(Brcod)
+                    Dim Old As Object = Scalar(Cn, "select lh_uflg from locissuehead where lh_vn = @vn and lh_brcod = @br", "vn", Vn, "br", Br)
+                    If Vn <= 0 OrElse (Edit = 0 AndAlso Old IsNot Nothing) Then
+                        Vn = CDbl(Scalar(Cn, "select (coalesce(max(lh_vn), 0) + 1)::float8 from locissuehead where lh_brcod = @br", "br", Br))
+                    ElseIf Old IsNot Nothing AndAlso CInt(Old) <> 0 Then
+                        Return 0
+                    End If
+                    Run(Cn, "delete from locissuedet where ld_hid in (select lh_id from locissuehead where lh_vn = @vn and lh_brcod = @br)", "vn", Vn, "br", Br)
+                    Run(Cn, "delete from locissuehead where lh_vn = @vn and lh_brcod = @br", "vn", Vn, "br", Br)
+                    Dim Hid As Object = Scalar(Cn, "insert into locissuehead (lh_vn, lh_brcod, lh_dt, lh_locno, lh_locid, lh_rc) select @vn, @br, @dt, @loc, " &
+                        "(select l_id from location where l_no = @loc), @rc returning lh_id", "vn", Vn, "br", Br, "dt", JobDate(Bdt), "loc", Trim(Locno), "rc", Trim(Rc))
+                    For Each D As XmlData In TableRows(Orddet)
+                        If D.Text("LD_PMCOD") = "" OrElse D.Num("LD_QTY") = 0 Then Continue For
+                        Run(Cn, "insert into locissuedet (ld_hid, ld_sno, ld_pmcod, ld_pmid, ld_qty) values (@hid, @sno, @pc, @pmid, @qty)",
+                            "hid", Hid, "sno", D.Int("LD_SNO"), "pc", D.Text("LD_PMCOD"), "pmid", D.Num("LD_PMID"), "qty", D.Num("LD_QTY"))
+                    Next
+                    Tr.Commit()
+                End Using
+            End Using
+            Return Vn
+        Catch ex As Exception
+            Console.Error.WriteLine("fbAddLOCISSUE: " & ex.Message)
+            Return 0
+        End Try
+    End Function
+
+    ''' <summary>Location issue DVn of the branch (LH_* with the location's and the rep's names), its lines (LD_* with PM_NM) in RsDet.</summary>
+    Public Function fvGetLOCISSUED(ByVal sCons As String, ByVal DVn As Double, ByVal BRCOD As String, ByRef RsDet As DataSet, ByVal wusr As String, ByVal wpwd As String) As DataSet
+        RsDet = GetDataSet(sCons, "select LD_SNO, LD_PMCOD, PM_NM, LD_QTY, LD_PMID from locissuedet join locissuehead on ld_hid = lh_id left join promas on ld_pmcod = pm_cod " &
+            "where lh_vn = @vn and lh_brcod = @br order by ld_sno", "vn", DVn, "br", Trim(BRCOD))
+        Return GetDataSet(sCons, "select LH_VN, LH_BRCOD, LH_DT, LH_LOCNO, LH_LOCID, L_DES, LH_RC, RM_NM, LH_UFLG from locissuehead left join location on lh_locid = l_id " &
+            "left join repmas on lh_rc = rm_cod where lh_vn = @vn and lh_brcod = @br", "vn", DVn, "br", Trim(BRCOD))
+    End Function
+
+    ''' <summary>
+    ''' Updates saved location issue Vn of the branch: each line's quantity leaves the branch's own
+    ''' stock (rows of no location, oldest first) and goes into a stock row of the location
+    ''' (st_locid). Answers the message; nothing is moved when the stock is short.
+    ''' </summary>
+    Public Function fsUpdatelocissue(ByVal sCons As String, ByVal DT As String, ByVal brcod As String, ByVal Vn As Double, ByVal Usr As String,
+                                     ByVal wusr As String, ByVal wpwd As String) As String
+        Try
+            Dim Br As String = Trim(brcod)
+            Using Cn As NpgsqlConnection = Connect(sCons)
+                Using Tr As NpgsqlTransaction = Cn.BeginTransaction()
+                    Dim H As DataTable = Fill(Cn, "select lh_id, lh_locid from locissuehead where lh_vn = @vn and lh_brcod = @br and coalesce(lh_uflg, 0) = 0", "",
+                        New Object() {"vn", Vn, "br", Br}).Tables(0)
+                    If H.Rows.Count = 0 Then Return "Location issue " & CStr(Vn) & " not found or already updated"
+                    Dim Loc As Object = H.Rows(0)("lh_locid")
+                    For Each L As DataRow In Fill(Cn, "select ld_pmcod, ld_qty from locissuedet where ld_hid = @id order by ld_sno", "", New Object() {"id", H.Rows(0)("lh_id")}).Tables(0).Rows
+                        Dim Need As Double = CDbl(L("ld_qty"))
+                        For Each S As DataRow In Fill(Cn, "select st_id, st_qty from stomas where st_cod = @pc and st_brcod = @br and coalesce(st_locid, 0) = 0 and st_qty > 0 order by st_dt, st_id",
+                                "", New Object() {"pc", L("ld_pmcod"), "br", Br}).Tables(0).Rows
+                            If Need <= 0 Then Exit For
+                            Dim Q As Double = Math.Min(Need, CDbl(S("st_qty")))
+                            Need -= Q
+                            Run(Cn, "update stomas set st_qty = st_qty - @q where st_id = @id", "q", Q, "id", S("st_id"))
+                            Run(Cn, "insert into stomas (st_cod, st_pmid, st_brcod, st_brid, st_qty, st_un, st_nrt, st_srt, st_mrp, st_dt, st_locid) " &
+                                "select st_cod, st_pmid, st_brcod, st_brid, @q, st_un, st_nrt, st_srt, st_mrp, @dt, @loc from stomas where st_id = @id",
+                                "q", Q, "dt", JobDate(DT), "loc", CInt(Loc), "id", S("st_id"))
+                        Next
+                        If Need > 0.0000001 Then
+                            Tr.Rollback()
+                            Return "Stock not available " & CStr(L("ld_pmcod"))
+                        End If
+                    Next
+                    Run(Cn, "update locissuehead set lh_uflg = 1, lh_usr = @usr where lh_id = @id", "usr", Trim(Usr), "id", H.Rows(0)("lh_id"))
+                    Tr.Commit()
+                End Using
+            End Using
+            Return "Updated"
+        Catch ex As Exception
+            Return ex.Message
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' What location Locid of the branch holds from its updated issues not yet returned, by
+    ''' product: RCTQTY issued, STKQTY its stock rows still hold, SALEQTY the difference (sold from
+    ''' there), with the issue's rep (RM_COD, RM_NM) and date (DT).
+    ''' </summary>
+    Public Function fvGetLOCRETURN(ByVal sCons As String, ByVal Locid As Double, ByVal sBrcod As String, ByVal wusr As String, ByVal wpwd As String) As DataSet
+        Return GetDataSet(sCons, "select RM_COD, RM_NM, DT, PM_COD, PM_NM, RCTQTY, RCTQTY - STKQTY as SALEQTY, STKQTY from (select max(lh_rc) as RM_COD, max(rm_nm) as RM_NM, " &
+            "max(lh_dt) as DT, ld_pmcod as PM_COD, max(pm_nm) as PM_NM, sum(ld_qty) as RCTQTY, (select coalesce(sum(st_qty), 0) from stomas where st_cod = ld_pmcod " &
+            "and st_brcod = @br and st_locid = @loc) as STKQTY from locissuehead join locissuedet on ld_hid = lh_id left join promas on ld_pmcod = pm_cod " &
+            "left join repmas on lh_rc = rm_cod where lh_locid = @loc and lh_brcod = @br and lh_uflg = 1 group by ld_pmcod) x order by PM_COD",
+            "loc", CLng(Locid), "br", Trim(sBrcod))
+    End Function
+
+    ''' <summary>
+    ''' Closes the van of location Locid at the branch on Dt: what its stock rows still hold goes
+    ''' back into the branch's own stock of each product, and its updated issues are marked returned.
+    ''' Answers "OK", or the message.
+    ''' </summary>
+    Public Function fsUpdateVANBillALL(ByVal sCons As String, ByVal Dt As String, ByVal Brcod As String, ByVal Locid As Double, ByVal Acpupro As String,
+                                       ByVal Acbasepro As String, ByVal decpos As Integer, ByVal wusr As String, ByVal wpwd As String) As String
+        Try
+            Dim Br As String = Trim(Brcod)
+            Using Cn As NpgsqlConnection = Connect(sCons)
+                Using Tr As NpgsqlTransaction = Cn.BeginTransaction()
+                    If Run(Cn, "update locissuehead set lh_uflg = 2, lh_rdt = @dt where lh_locid = @loc and lh_brcod = @br and lh_uflg = 1", "dt", JobDate(Dt), "loc", CLng(Locid), "br", Br) = 0 Then
+                        Return "Nothing issued to this location"
+                    End If
+                    Run(Cn, "update stomas b set st_qty = b.st_qty + l.q from (select st_cod as pc, sum(st_qty) as q from stomas where st_brcod = @br and st_locid = @loc group by st_cod) l " &
+                        "where b.st_id = (select min(st_id) from stomas where st_cod = l.pc and st_brcod = @br and coalesce(st_locid, 0) = 0)", "br", Br, "loc", CInt(Locid))
+                    Run(Cn, "update stomas set st_qty = 0 where st_brcod = @br and st_locid = @loc", "br", Br, "loc", CInt(Locid))
+                    Tr.Commit()
+                End Using
+            End Using
+            Return "OK"
+        Catch ex As Exception
+            Return ex.Message
+        End Try
+    End Function
+
     ' ---- job issue ----
 
     ''' <summary>

@@ -187,6 +187,96 @@ Public Class JobWorkTests
                End Sub)
     End Sub
 
+    ''' <summary>Location JW2VAN and product code with qty in stock at HO.</summary>
+    Private Shared Sub Van(code As String, qty As Double)
+        Exec("insert into location (l_no, l_des) select 'JW2VAN', 'TOWN VAN' where not exists (select 1 from location where l_no = 'JW2VAN')")
+        Product(code, "SOAP " & code, 10, qty)
+    End Sub
+
+    Private Shared Function BranchStock(product As String) As Double
+        Return CDbl(Q("select coalesce(sum(st_qty), 0) from stomas where st_cod = '" & product & "' and st_brcod = 'HO' and coalesce(st_locid, 0) = 0").Rows(0)(0))
+    End Function
+
+    <Fact>
+    Public Sub Location_issue_moves_the_stock_to_the_location()
+        Ui.Run(Sub()
+                   Dim m = T2.Admin()
+                   Van("JW2SOAP", 30)
+                   m.LocationIssueToolStripMenuItem.PerformClick()
+                   Dim f = m.MdiChildren.OfType(Of Locissue)().Last()
+                   f.TxtCrCode.Text = "JW2VAN"
+                   Assert.False(Validate(f, "TxtCrCode_Validating"))
+                   Assert.Equal("TOWN VAN", f.LblCrcode.Text)
+                   f.TxtRc.Text = "R01"
+                   Assert.False(Validate(f, "TxtRc_Validating"))
+                   AddRow(f.DgvItems, "JW2SOAP", "", "12", "0")
+                   Handler(f, "DgvItems_CellEndEdit", f.DgvItems, New DataGridViewCellEventArgs(0, 0))
+                   Assert.Equal("SOAP JW2SOAP", CStr(f.DgvItems.Rows(0).Cells("Product").Value))
+                   Ui.AnswerYes = True
+                   Try
+                       f.BtnUpdate.PerformClick()
+                   Finally
+                       Ui.AnswerYes = False
+                   End Try
+                   Assert.Equal("Updated", Ui.LastMessage())
+                   Assert.Equal(18.0, BranchStock("JW2SOAP"))
+                   Assert.Equal(12.0, CDbl(Q("select sum(st_qty) from stomas s join location on st_locid = l_id where st_cod = 'JW2SOAP' and l_no = 'JW2VAN'").Rows(0)(0)))
+                   f.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Location_issue_without_a_location_is_not_saved()
+        Ui.Run(Sub()
+                   Dim m = T2.Admin()
+                   m.LocationIssueToolStripMenuItem.PerformClick()
+                   Dim f = m.MdiChildren.OfType(Of Locissue)().Last()
+                   Dim vn = Val(f.TxtVno.Text)
+                   f.TxtRc.Text = "R01"
+                   f.BtnSave.PerformClick()
+                   Assert.Equal("Location not entered", Ui.LastMessage())
+                   Assert.Equal(0, Q("select * from locissuehead where lh_vn = " & vn & " and lh_brcod = 'HO'").Rows.Count)
+                   f.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Location_return_shows_what_the_location_holds_and_takes_it_back()
+        Ui.Run(Sub()
+                   Dim m = T2.Admin()
+                   Van("JW2TEA", 20)
+                   Dim t As New DataTable("Table")
+                   For Each c In {"LD_SNO", "LD_PMCOD", "LD_PMID", "LD_QTY"}
+                       t.Columns.Add(c, GetType(String))
+                   Next
+                   t.Rows.Add(1, "JW2TEA", Q("select pm_id from promas where pm_cod = 'JW2TEA'").Rows(0)(0), 5)
+                   Dim w As New IO.StringWriter
+                   t.WriteXml(w)
+                   Dim Fn As New ClassLocissueFn
+                   Dim issue As New ClassLocIssue With {.Vno = 0, .Bdt = m_Date, .Rc = "R01", .Locno = "JW2VAN", .Brcod = "HO", .Orddet = w.ToString()}
+                   Fn.AddLocissue(issue, 0)
+                   Assert.Equal("Updated", Fn.UpdateLocissue(issue))
+                   Assert.Equal(15.0, BranchStock("JW2TEA"))
+                   m.LocationIssueToolStripMenuItem1.PerformClick()
+                   Dim f = m.MdiChildren.OfType(Of LocReturn)().Last()
+                   f.TxtCrCode.Text = "JW2VAN"
+                   Assert.False(Validate(f, "TxtCrCode_Validating"))
+                   Dim row = f.DgvRpt.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("Code").Value) = "JW2TEA")
+                   Assert.Equal(5.0, Val(row.Cells("Rct_Qty").Value))
+                   Assert.Equal(5.0, Val(row.Cells("Stock_Qty").Value))
+                   Assert.Equal("R01", f.TxtRc.Text)
+                   Ui.AnswerYes = True
+                   Try
+                       f.BtnUpdate.PerformClick()
+                   Finally
+                       Ui.AnswerYes = False
+                   End Try
+                   Assert.Equal("over", Ui.LastMessage())
+                   Assert.Equal(20.0, BranchStock("JW2TEA"))
+                   f.Close()
+               End Sub)
+    End Sub
+
     <Fact>
     Public Sub Delivery_entry_records_who_delivered_a_pending_bill()
         Ui.Run(Sub()

@@ -375,5 +375,11 @@ Partial Public Class MainFormOLD
         new_barcode_print.Show()
     End Sub
 
+    Private Sub Location_Issue_Click(sender As Object, e As EventArgs) Handles Location_Issue.Click
+        Dim newiss As New Locissue
+        newiss.MdiParent = Me
+        newiss.Show()
+    End Sub
+
 End Class
 End Namespace

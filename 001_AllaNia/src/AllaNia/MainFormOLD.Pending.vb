@@ -183,13 +183,6 @@ Partial Public Class MainFormOLD
         Newtranregfrm.Show()
     End Sub
 
-    ' from MainFormOLD.5.vb: Locissue
-    Private Sub Location_Issue_Click(sender As Object, e As EventArgs) Handles Location_Issue.Click
-        Dim newiss As New Locissue
-        newiss.MdiParent = Me
-        newiss.Show()
-    End Sub
-
     ' from MainFormOLD.5.vb: MthSalesNew
     Private Sub Month_Wise_Sales_Click(sender As Object, e As EventArgs) Handles Month_Wise_Sales.Click
         Dim New_Month_Wise_Sales As New MthSalesNew

@@ -926,5 +926,12 @@ Partial Public Class Mainform
         form.Show()
     End Sub
 
+    Private Sub LocationIssueToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LocationIssueToolStripMenuItem.Click
+        ' The location issue menu opens Locissue.
+        Dim form As New Locissue
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
 End Class
 End Namespace

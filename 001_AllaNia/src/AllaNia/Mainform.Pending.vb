@@ -243,14 +243,6 @@ Partial Public Class Mainform
         frm.Show()
     End Sub
 
-    ' from Mainform.4.vb: Locissue
-    Private Sub LocationIssueToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LocationIssueToolStripMenuItem.Click
-        ' The location issue menu opens Locissue.
-        Dim form As New Locissue
-        form.MdiParent = Me
-        form.Show()
-    End Sub
-
     ' from Mainform.5.vb: StockEntry
     Private Sub PDTConversionToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PDTConversionToolStripMenuItem.Click
         Dim frm As New StockEntry
