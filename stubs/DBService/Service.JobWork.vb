@@ -11,7 +11,10 @@
 ' UPD_JOBISSUE) with its print (fvRptJOBISSUE); job billing (JOBBILL through ClassBillingFn.UpdateJOBBill and
 ' RPT_JOBBILL: fsUpdateJOBBill, the work of UPD_JOBILLING, and fvRptJOBbill, the work of RPT_JOBBILL; its pending
 ' job's issue lines through ClassReordFn: fvGetPENDINGDCDETAILFORBILLING); Delivery Entry (DispatchUpdater:
-' fvGetDispDet, UpdateDispdet, on the sales bill's sh_dmcod, sh_dmid, sh_dispdt).
+' fvGetDispDet, UpdateDispdet, on the sales bill's sh_dmcod, sh_dmid, sh_dispdt); job outward's stock grid and
+' print (fvGetStockforProduction, fvRptJOBOUTWARD); rental prints and documents (fvGetRPT_RENTISSUE, RPT_RENTBILL,
+' fvGetRentDocuTrn, fbAddRentDocuTrn); Location Issue and Return (Locissue, LocReturn through ClassLocissueFn:
+' fvGetLastlocissueVou, fbAddLOCISSUE, fvGetLOCISSUED, fsUpdatelocissue, fvGetLOCRETURN, fsUpdateVANBillALL).
 Imports Npgsql
 
 Namespace allaNia.DBService
@@ -485,6 +488,50 @@ Partial Public Class DBService
     Public Function GetPENDINGRENTAL(ByVal TS As String, ByVal Brcod As String) As DataSet
         Return GetDataSet(TS, "select RH_NO, RH_DT, RH_MOB, RH_NAME, RH_AD1, RH_AD2, RH_AD3, Rh_brcod, Rh_brid, Rh_id, Rh_vn from rentsalhead " &
             "where coalesce(rh_flg, 0) = 0 and (@br = '' or rh_brcod = @br) order by rh_dt, rh_id", "br", Trim(Brcod))
+    End Function
+
+    ''' <summary>Rental No of the branch for its prints: the order with its location and branch, and each line with its product.</summary>
+    Private Function RentalPrint(ByVal sC As String, ByVal No As String, ByVal Brcod As String) As DataSet
+        Return GetDataSet(sC, "select BR_NM, RH_NO, RH_DT, RH_NAME, RH_AD1, RH_AD2, RH_AD3, RH_MOB, L_NO, L_DES, RH_ADV, RH_DURATION, RH_RDT, RH_BILLNO, RH_TOT, RH_TAXAMT, " &
+            "RD_SNO, RD_PMCOD, PM_NM, RD_QTY, RD_RATE, RD_TAX, RD_TAXAMT, RD_TOT from rentsalhead join rentsaldet on rd_hid = rh_id left join promas on rd_pmcod = pm_cod " &
+            "left join location on rh_locid = l_id left join brmas on br_cod = rh_brcod where rh_no = @no and rh_brcod = @br order by rd_sno", "no", Trim(No), "br", Trim(Brcod))
+    End Function
+
+    ''' <summary>The rental issue's print (RentIssue).</summary>
+    Public Function fvGetRPT_RENTISSUE(ByVal sC As String, ByVal No As String, ByVal Brcod As String, ByVal Wusr As String, ByVal Wpwd As String) As DataSet
+        Return RentalPrint(sC, No, Brcod)
+    End Function
+
+    ''' <summary>The rental bill's print (RentReturn): the returned rental, billed under its number.</summary>
+    Public Function RPT_RENTBILL(ByVal sC As String, ByVal No As String, ByVal Brcod As String, ByVal Wusr As String, ByVal Wpwd As String) As DataSet
+        Return RentalPrint(sC, No, Brcod)
+    End Function
+
+    ''' <summary>The documents listed for rental Code (the grid reads DT_SLNO, DT_DES, DT_DT, DT_EDT, DT_FILENAME).</summary>
+    Public Function fvGetRentDocuTrn(ByVal Code As String, ByVal TS As String) As DataSet
+        Return GetDataSet(TS, "select DT_SLNO, DT_DES, DT_DT, DT_EDT, DT_FILENAME from rentdocutrn where dt_rhno = @code order by dt_slno", "code", Trim(Code))
+    End Function
+
+    ''' <summary>Replaces rental Code's (id Id) document list with the rows of the grid's table that have a name.</summary>
+    Public Function fbAddRentDocuTrn(ByVal Xs As String, ByVal Code As String, ByVal Id As Double, ByVal Ts As String) As Boolean
+        Try
+            Using Cn As NpgsqlConnection = Connect(Ts)
+                Using Tr As NpgsqlTransaction = Cn.BeginTransaction()
+                    Run(Cn, "delete from rentdocutrn where dt_rhno = @code", "code", Trim(Code))
+                    For Each X As XmlData In TableRows(Xs)
+                        If X.Text("DT_DES") = "" Then Continue For
+                        Run(Cn, "insert into rentdocutrn (dt_rhno, dt_rhid, dt_slno, dt_des, dt_dt, dt_edt, dt_filename) values (@code, @id, @slno, @des, @dt, @edt, @file)",
+                            "code", Trim(Code), "id", Id, "slno", X.Int("DT_SLNO"), "des", X.Text("DT_DES"), "dt", JobDate(Left(X.Text("DT_DT"), 10)),
+                            "edt", JobDate(Left(X.Text("DT_EDT"), 10)), "file", X.Text("DT_FILENAME"))
+                    Next
+                    Tr.Commit()
+                End Using
+            End Using
+            Return True
+        Catch ex As Exception
+            Console.Error.WriteLine("fbAddRentDocuTrn: " & ex.Message)
+            Return False
+        End Try
     End Function
 
     ' ---- job billing ----

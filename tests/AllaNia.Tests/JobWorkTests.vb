@@ -278,6 +278,40 @@ Public Class JobWorkTests
     End Sub
 
     <Fact>
+    Public Sub A_rental_issue_copy_prints_the_rental_with_its_lines()
+        Ui.Run(Sub()
+                   Dim m = T2.Admin()
+                   Van("JW2TENT", 4)
+                   Dim t As New DataTable("Table")
+                   For Each c In {"CRD_SNO", "CRD_PMCOD", "CRD_PMID", "CRD_QTY", "CRD_BUN", "CRD_RATE", "CRD_TOT"}
+                       t.Columns.Add(c, GetType(String))
+                   Next
+                   t.Rows.Add(1, "JW2TENT", Q("select pm_id from promas where pm_cod = 'JW2TENT'").Rows(0)(0), 2, 1, 500, 1000)
+                   Dim w As New IO.StringWriter
+                   t.WriteXml(w)
+                   Dim loc = CDbl(Q("select l_id from location where l_no = 'JW2VAN'").Rows(0)(0))
+                   Call New ClassRentalFn().AddRental(New ClassRental With {.CRH_NAME = "JW2 GUEST", .CRH_MOB = "5550001", .CRH_DT = m_Date, .CRH_TOT = 1000}, w.ToString(),
+                                                      "HO", 0, "JW2R1", 0, loc, 0, New DBService.DBService())
+                   m.RentalIssueToolStripMenuItem.PerformClick()
+                   Dim f = m.MdiChildren.OfType(Of RentIssue)().Last()
+                   f.BtnCopy.PerformClick()
+                   f.TxtCno.Text = "JW2R1"
+                   f.BtnCopyOk.PerformClick()
+                   Ui.Until(Function() Ui.Open(Of Rpt_Viewer)() IsNot Nothing)
+                   Dim v = Ui.Open(Of Rpt_Viewer)()
+                   Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "rent-" & Guid.NewGuid().ToString("N") & ".pdf")
+                   Ui.SaveAs = file
+                   v.CrptV.Controls.OfType(Of ToolStrip)().First().Items.Cast(Of ToolStripItem)().First(Function(i) i.Text = "Export").PerformClick()
+                   Ui.Until(Function() IO.File.Exists(file))
+                   Dim printed = IO.File.ReadAllText(file, Text.Encoding.ASCII)
+                   Assert.Contains("JW2 GUEST", printed)
+                   Assert.Contains("SOAP JW2TENT", printed)
+                   v.Close()
+                   f.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub Delivery_entry_records_who_delivered_a_pending_bill()
         Ui.Run(Sub()
                    Dim m = T2.Admin()

@@ -203,3 +203,15 @@ create table locissuedet (
     ld_pmid numeric(18),
     ld_qty float8
 );
+
+-- A rental's documents (RentIssue, RentReturn: fvGetRentDocuTrn, fbAddRentDocuTrn), listed as the
+-- account documents are (docutrn), under the rental's number.
+create table rentdocutrn (
+    dt_rhno citext,
+    dt_rhid numeric(18),
+    dt_slno int,
+    dt_des citext,
+    dt_dt timestamp,
+    dt_edt timestamp,
+    dt_filename citext
+);
