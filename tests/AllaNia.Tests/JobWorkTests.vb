@@ -312,6 +312,23 @@ Public Class JobWorkTests
     End Sub
 
     <Fact>
+    Public Sub A_rentals_document_list_is_kept()
+        Ui.Run(Sub()
+                   Dim m = T2.Admin()
+                   m.RentalIssueToolStripMenuItem.PerformClick()
+                   Dim f = m.MdiChildren.OfType(Of RentIssue)().Last()
+                   f.txtorderno.Text = "JW2R2"
+                   f.btndocument.PerformClick()
+                   AddRow(f.Dgv, 1, "ID PROOF", DBNull.Value, DBNull.Value, "jw2id.pdf", "", "")
+                   f.CmdDSave.PerformClick()
+                   Assert.Equal("Document Details Saved", Ui.LastMessage())
+                   f.btndocument.PerformClick()
+                   Assert.Contains(f.Dgv.Rows.Cast(Of DataGridViewRow)(), Function(r) CStr(r.Cells("DT_DES").Value) = "ID PROOF")
+                   f.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub Delivery_entry_records_who_delivered_a_pending_bill()
         Ui.Run(Sub()
                    Dim m = T2.Admin()

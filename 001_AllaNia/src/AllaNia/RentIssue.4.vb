@@ -190,6 +190,7 @@ Partial Public Class RentIssue
         ' columns because they are added after binding, and 4 and 5 are the browse columns added
         ' to DocDt above.
         For i = 0 To Dgv.Rows.Count - 1
+            If Dgv.Rows(i).IsNewRow Then Exit For
             Dgv.Item(6, i).Value = "View"
             Dgv.Item(7, i).Value = "Browse"
         Next
