@@ -5,14 +5,6 @@ Namespace allaNia
 Partial Public Class Mainform
     Inherits System.Windows.Forms.Form
 
-    ' from Mainform.2.vb: Salesmanwise
-    Private Sub StatusBarToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Dim Lobj As New Salesmanwise
-        Lobj.MdiParent = Me
-        Lobj.Show()
-
-    End Sub
-
     ' from Mainform.2.vb: PurchaseRegNew
     Private Sub PurchaseRegisterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
@@ -47,15 +39,6 @@ Partial Public Class Mainform
         Dim product As New AdhocRegNew
         product.MdiParent = Me
         product.Show()
-    End Sub
-
-    ' from Mainform.4.vb: SalesmanwiseDetails
-    Private Sub SalesmanwiseDetailsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        ' Opens the same form type as the SalesManWiseSales menu, and each call creates its own
-        ' window.
-        Dim form As New SalesmanwiseDetails
-        form.MdiParent = Me
-        form.Show()
     End Sub
 
     ' from Mainform.4.vb: purchaseregbillwise
@@ -105,14 +88,6 @@ Partial Public Class Mainform
         form.Show()
     End Sub
 
-    ' from Mainform.4.vb: deptwisesales
-    Private Sub DeptWiseSalesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeptWiseSalesToolStripMenuItem.Click
-        ' The variable here is named forms. It holds only this new instance.
-        Dim forms As New deptwisesales
-        forms.MdiParent = Me
-        forms.Show()
-    End Sub
-
     ' from Mainform.4.vb: DcRegister
     Private Sub DCRegisterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DCRegisterToolStripMenuItem.Click
         Dim form As New DcRegister
@@ -126,23 +101,6 @@ Partial Public Class Mainform
         form.MdiParent = Me
         form.Show()
 
-    End Sub
-
-    ' from Mainform.4.vb: salesmanwise
-    Private Sub SalesSummaryToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalesSummaryToolStripMenuItem.Click
-        ' The sales summary menu opens salesmanwise. SalesManWiseSales opens SalesmanwiseDetails.
-        Dim form As New salesmanwise
-        form.MdiParent = Me
-        form.Show()
-    End Sub
-
-    ' from Mainform.4.vb: SalesmanwiseDetails
-    Private Sub SalesManWiseSalesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalesManWiseSalesToolStripMenuItem.Click
-        ' Also opened from SalesmanwiseDetailsToolStripMenuItem_Click. Each click adds another
-        ' window.
-        Dim form As New SalesmanwiseDetails
-        form.MdiParent = Me
-        form.Show()
     End Sub
 
     ' from Mainform.4.vb: QTNRegNew
@@ -183,20 +141,6 @@ Partial Public Class Mainform
         form.Show()
     End Sub
 
-    ' from Mainform.4.vb: MthSalesNew
-    Private Sub ToolStripMthsale_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMthsale.Click
-        Dim form As New MthSalesNew
-        form.MdiParent = Me
-        form.Show()
-    End Sub
-
-    ' from Mainform.4.vb: ProCusMthSales
-    Private Sub ProductwiseCustomerwiseMonthwisesales_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProductwiseCustomerwiseMonthwisesales.Click
-        Dim form As New ProCusMthSales
-        form.MdiParent = Me
-        form.Show()
-    End Sub
-
     ' from Mainform.4.vb: PurchaseRegNew
     Private Sub PurchaseRegisterToolStripMenuItem_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PurchaseRegisterToolStripMenuItem.Click
         ' The purchase register in the purchase menu opens PurchaseRegNew. The accounts purchase
@@ -225,22 +169,6 @@ Partial Public Class Mainform
         Dim form As New UPDStocklist
         form.MdiParent = Me
         form.Show()
-    End Sub
-
-    ' from Mainform.4.vb: GPProdNew
-    Private Sub ProductWiseGPToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ProductWiseGPToolStripMenuItem.Click
-        ' Product-wise GP opens GPProdNew.
-        Dim form As New GPProdNew
-        form.MdiParent = Me
-        form.Show()
-    End Sub
-
-    ' from Mainform.4.vb: GPCUS
-    Private Sub CustomerWiseGPToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CustomerWiseGPToolStripMenuItem.Click
-        ' Customer-wise GP opens GPCUS.
-        Dim frm As New GPCUS
-        frm.MdiParent = Me
-        frm.Show()
     End Sub
 
     ' from Mainform.5.vb: StockEntry
@@ -272,13 +200,6 @@ Partial Public Class Mainform
         q.Show()
     End Sub
 
-    ' from Mainform.5.vb: TypewiseSales
-    Private Sub TypewiseSalesReg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TypewiseSalesReg.Click
-        Dim X1 As New TypewiseSales
-        X1.MdiParent = Me
-        X1.Show()
-    End Sub
-
     ' from Mainform.5.vb: Tracking
     Private Sub PurchaseApprovalToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PurchaseApprovalToolStripMenuItem.Click
         Dim frm As New Tracking
@@ -291,13 +212,6 @@ Partial Public Class Mainform
         Dim f As New UnUpdReg
         f.MdiParent = Me
         f.Show()
-    End Sub
-
-    ' from Mainform.5.vb: SalesFlash
-    Private Sub SalesFlashToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalesFlashToolStripMenuItem.Click
-        Dim x As New SalesFlash
-        x.MdiParent = Me
-        x.Show()
     End Sub
 
     ' from Mainform.5.vb: PendPuOrd
@@ -321,13 +235,6 @@ Partial Public Class Mainform
         p.Show()
     End Sub
 
-    ' from Mainform.5.vb: VoucherInit
-    Private Sub DocumentNoInitilizationToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DocumentNoInitilizationToolStripMenuItem.Click
-        Dim p As New VoucherInit
-        p.MdiParent = Me
-        p.Show()
-    End Sub
-
     ' from Mainform.5.vb: SalesOrderRegister
     Private Sub salesordrpt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles salesordrpt.Click
         Dim s As New SalesOrderRegister
@@ -345,13 +252,6 @@ Partial Public Class Mainform
     ' from Mainform.5.vb: PoAnalysis
     Private Sub ConsolidatedPOToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ConsolidatedPOToolStripMenuItem.Click
         Dim frm1 As PoAnalysis = New PoAnalysis()
-        frm1.MdiParent = Me
-        frm1.Show()
-    End Sub
-
-    ' from Mainform.5.vb: Backup
-    Private Sub BackupToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BackupToolStripMenuItem.Click
-        Dim frm1 As New Backup
         frm1.MdiParent = Me
         frm1.Show()
     End Sub
