@@ -63,7 +63,10 @@ Public Class JobWorkTests
                    Dim job = Q("select jm_flg, jm_billno from jobmas where jm_id = " & id).Rows(0)
                    Assert.Equal("B", CStr(job("jm_flg")))
                    Dim bill = CStr(job("jm_billno"))
-                   Assert.Equal(300.0, CDbl(Q("select sh_amt from salhead where sh_no = '" & bill & "' and sh_brcod = 'HO' and sh_jobid = 1").Rows(0)(0)))
+                   Dim h = Q("select sh_amt, sh_dt from salhead where sh_no = '" & bill & "' and sh_brcod = 'HO' and sh_jobid = 1").Rows(0)
+                   Assert.Equal(300.0, CDbl(h("sh_amt")))
+                   ' The bill is made on the working date.
+                   Assert.Equal(m_Date.Date, CDate(h("sh_dt")).Date)
                    ' The issued wood goes with the bill (a line of no value) and leaves the delivered stock.
                    Assert.Equal(3.0, CDbl(Q("select sd_qty from saldet where sd_no = '" & bill & "' and sd_tc = '55' and sd_pc = 'JW2MAT'").Rows(0)(0)))
                    Assert.Equal(dcqty - 3, CDbl(Q("select sum(st_dcqty) from stomas where st_cod = 'JW2MAT'").Rows(0)(0)))

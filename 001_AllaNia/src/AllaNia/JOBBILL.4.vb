@@ -147,6 +147,7 @@ Partial Public Class JOBBILL
         Billdata.Offerdis = Val(lblOffer.Text)
 
         Billdata.Billtype = CmbBtyp.SelectedIndex
+        Billdata.BillDate = m_Date
         Billdata.Rc = Trim(TxtRc.Text)
         Billdata.Cuname = Cunm
 
