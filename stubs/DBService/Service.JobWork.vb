@@ -11,7 +11,7 @@
 ' UPD_JOBISSUE) with its print (fvRptJOBISSUE); job billing (JOBBILL through ClassBillingFn.UpdateJOBBill and
 ' RPT_JOBBILL: fsUpdateJOBBill, the work of UPD_JOBILLING, and fvRptJOBbill, the work of RPT_JOBBILL; its pending
 ' job's issue lines through ClassReordFn: fvGetPENDINGDCDETAILFORBILLING); Delivery Entry (DispatchUpdater:
-' fvGetDispDet, UpdateDispdet, on the sales bill's sh_dmcod, sh_dmid, sh_dispdt); job outward's stock grid and
+' fvGetDispDet, UpdateDispdet, getDispData, on the sales bill's sh_dmcod, sh_dmid, sh_dispdt); job outward's stock grid and
 ' print (fvGetStockforProduction, fvRptJOBOUTWARD); rental prints and documents (fvGetRPT_RENTISSUE, RPT_RENTBILL,
 ' fvGetRentDocuTrn, fbAddRentDocuTrn); Location Issue and Return (Locissue, LocReturn through ClassLocissueFn:
 ' fvGetLastlocissueVou, fbAddLOCISSUE, fvGetLOCISSUED, fsUpdatelocissue, fvGetLOCRETURN, fsUpdateVANBillALL).
@@ -674,6 +674,11 @@ Partial Public Class DBService
             "where sh_brcod = @br and sh_dt >= @dtf::date and sh_dt < @dtt::date + 1 and coalesce(sh_flg, '') <> 'C' " &
             "and (@opt = 0 or (@opt = 1) = (coalesce(sh_dmcod, '') = '')) order by sh_dt, sh_id",
             "br", Trim(brcod), "dtf", Trim(dtf), "dtt", Trim(dtt), "opt", Opt)
+    End Function
+
+    ''' <summary>The delivery men as Delivery Entry's Dispatched By box suggests them: "name|code".</summary>
+    Public Function getDispData(ByVal S As String, ByVal wusr As String, ByVal wpwd As String) As DataSet
+        Return GetDataSet(S, "select dm_nm || '|' || dm_cod as dm from delmas order by dm_nm")
     End Function
 
     ''' <summary>Records that bill shid was delivered by Dmcod (Dmid), now; answers "1", or "0" when there is no such bill.</summary>

@@ -346,6 +346,8 @@ Public Class JobWorkTests
                    Dim row = f.Dgvdis.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("BillNo").Value) = "JW2D1")
                    Assert.Equal("JW2 PARTY", CStr(row.Cells("Party").Value))
                    f.Dgvdis.CurrentCell = row.Cells("BillNo")
+                   ' The delivery men are suggested as name|code.
+                   Assert.Contains("VINOD|JW2DM", f.TxtDespby.AutoCompleteCustomSource.Cast(Of String)())
                    f.TxtDespby.Text = "VINOD|JW2DM"
                    Assert.False(Validate(f, "TxtDespby_Validating"))
                    f.BtnUPdate.PerformClick()
