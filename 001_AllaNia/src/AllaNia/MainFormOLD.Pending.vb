@@ -155,13 +155,6 @@ Partial Public Class MainFormOLD
         Newtranregfrm.Show()
     End Sub
 
-    ' from MainFormOLD.5.vb: Locissue
-    Private Sub Location_Issue_Click(sender As Object, e As EventArgs) Handles Location_Issue.Click
-        Dim newiss As New Locissue
-        newiss.MdiParent = Me
-        newiss.Show()
-    End Sub
-
     ' from MainFormOLD.5.vb: QuoteStatus
     Private Sub QuotStatus_Click(sender As Object, e As EventArgs) Handles QuotStatus.Click
         Dim n As New QuoteStatus()
