@@ -33,12 +33,12 @@ Public Class StatementTests
 
     ''' <summary>Debit less credit of an account in the year, as the ledger holds it.</summary>
     Private Shared Function Bal(code As String) As Double
-        Return CDbl(Q("select coalesce(sum(case when le_tc='1' then le_amt else -le_amt end),0) from ledger where le_cod='" & code & "' and le_dt>='2026-04-01' and le_dt<='2027-03-31'").Rows(0)(0))
+        Return CDbl(Q("select coalesce(sum(case when le_tc='1' then le_amt else -le_amt end),0) from ledger where le_cod='" & code & "' and le_dt<='2027-03-31'").Rows(0)(0))
     End Function
 
     ''' <summary>Income less expenditure of the year (groups of type 2 and 3), as the ledger holds it.</summary>
     Private Shared Function Profit() As Double
-        Return CDbl(Q("select coalesce(sum(case when le_tc='2' then le_amt else -le_amt end),0) from ledger l join acmas a on a.ac_cod=l.le_cod join groupmas g on g.gr_cod=a.ac_gc where g.gr_typ in (2,3) and l.le_dt>='2026-04-01' and le_dt<='2027-03-31'").Rows(0)(0))
+        Return CDbl(Q("select coalesce(sum(case when le_tc='2' then le_amt else -le_amt end),0) from ledger l join acmas a on a.ac_cod=l.le_cod join groupmas g on g.gr_cod=a.ac_gc where g.gr_typ in (2,3) and l.le_dt<='2027-03-31'").Rows(0)(0))
     End Function
 
     Private Shared Function Row(t As DataTable, col As String, value As String) As DataRow
@@ -138,7 +138,7 @@ Public Class StatementTests
                    Dim f = OpenFrom(Of Fundflow)(m.FundFlowToolStripMenuItem)
                    Show(f)
                    Dim t = Grid(f)
-                   Dim cap = CDbl(Q("select coalesce(sum(case when le_tc='2' then le_amt else -le_amt end),0) from ledger l join acmas a on a.ac_cod=l.le_cod where a.ac_gc='CAP' and l.le_dt>='2026-04-01'").Rows(0)(0))
+                   Dim cap = CDbl(Q("select coalesce(sum(case when le_tc='2' then le_amt else -le_amt end),0) from ledger l join acmas a on a.ac_cod=l.le_cod where a.ac_gc='CAP'").Rows(0)(0))
                    Assert.Equal(cap, CDbl(Row(t, "Code", "CAP")("Source")))
                    Assert.Equal(Profit(), CDbl(Row(t, "Particulars", "Net Profit")("Source")), 2)
                    Assert.Equal(t.Rows.Cast(Of DataRow)().Sum(Function(r) CDbl(r("Source"))), t.Rows.Cast(Of DataRow)().Sum(Function(r) CDbl(r("Application"))), 2)

@@ -48,6 +48,9 @@ Public Class YearEndTests
                        Ui.AnswerYes = False
                        Exec("update sysc set sy_opcode = '" & Convert.ToString(Sy(0)) & "', sy_clcode = '" & Convert.ToString(Sy(1)) & "', sy_pnlcode = '" & Convert.ToString(Sy(2)) & "'")
                        m_Sysc.OpCode = Op : m_Sysc.ClCode = Cl : m_Sysc.PnlCode = Pnl : m_Sysc.ClstkCal = Clstk
+                       ' The year 2001 lies before the company's year: what the test posted there goes again.
+                       Exec("delete from ledger where le_dt < '2002-01-01'")
+                       Exec("delete from clval where cl_dt = '2001-03-31'")
                        CloseAll()
                    End Try
                End Sub)
@@ -57,9 +60,9 @@ Public Class YearEndTests
     Public Sub Ac_posting_pos_posts_a_bill_the_ledger_lacks_once()
         Ui.Run(Sub()
                    Dim m = T2.Admin()
+                   Dim No = "YE" & (DateTime.Now.Ticks Mod 100000000).ToString()
                    Try
                        T2.Account("YESALES", "YE SALES", "SA")
-                       Dim No = "YE" & (DateTime.Now.Ticks Mod 100000000).ToString()
                        Exec("insert into promas (pm_cod, pm_nm, pm_un, pm_srt, pm_saaccod) select 'YEP1', 'YE PEN', 1, 10, 'YESALES' where not exists (select 1 from promas where pm_cod = 'YEP1')")
                        Exec("insert into salhead (sh_no, sh_brcod, sh_brid, sh_dt, sh_tc, sh_typ, sh_cucod, sh_amt, sh_disamt, sh_tax) select '" & No & "', 'HO', br_id, '2001-06-15', '50', 0, '', 100, 0, 5 from brmas where br_cod = 'HO'")
                        Exec("insert into saldet (sd_shid, sd_brcod, sd_no, sd_dt, sd_slno, sd_pc, sd_pmid, sd_qty, sd_srt, sd_amt, sd_disamt, sd_taxamt) select sh_id, 'HO', sh_no, sh_dt, 1, 'YEP1', (select pm_id from promas where pm_cod = 'YEP1'), 10, 10, 100, 0, 5 from salhead where sh_no = '" & No & "'")
@@ -80,6 +83,9 @@ Public Class YearEndTests
                        Assert.Equal(105.0, CDbl(l(1)("le_amt")), 4)
                    Finally
                        Ui.AnswerYes = False
+                       For Each t In {"ledger where le_rn", "credit where cr_no", "saldet where sd_no", "salhead where sh_no"}
+                           Exec("delete from " & t & " = '" & No & "'")
+                       Next
                        CloseAll()
                    End Try
                End Sub)
