@@ -88,7 +88,7 @@ Partial Public Class DBService
             Dim Counter As String = If(Dc, "br_dcno", If(Tfr, "br_tfrno", "br_billno"))
             Dim Tc As String = If(Dc, "51", If(Tfr, "52", "50"))
             Dim Brcod As String = B.Text("Brcod")
-            Dim Bdt As Date = Date.ParseExact(DT, "yyyy-MM-dd", CultureInfo.InvariantCulture)
+            Dim Bdt As Date = SalesDay(DT)
             Dim Odis As Double = B.Num("Odis")
             Dim Ftyp As Integer = B.Int("Ftyp")
             Dim Lines As List(Of XmlData) = SalesRows(Orddet)
@@ -283,6 +283,13 @@ Partial Public Class DBService
             If TypeOf N Is XmlElement AndAlso N.NamespaceURI <> "http://www.w3.org/2001/XMLSchema" AndAlso N.HasChildNodes Then Rows.Add(New XmlData(N.OuterXml))
         Next
         Return Rows
+    End Function
+
+    ''' <summary>The day a document is saved on: DT (yyyy-MM-dd), or today where the screen leaves its date unset (0001-01-01).</summary>
+    Private Shared Function SalesDay(ByVal DT As String) As Date
+        Dim D As Date = Date.ParseExact(DT, "yyyy-MM-dd", CultureInfo.InvariantCulture)
+        If D.Year < 1900 Then D = Date.Today
+        Return D
     End Function
 
     Private Shared Function SalesDate(ByVal S As String) As Object
@@ -506,7 +513,7 @@ Partial Public Class DBService
                         New Object() {"br", Brcod}).Tables(0).Rows(0)
                     Dim Brid As Long = CLng(Br("br_id"))
                     Dim Billno As String = B.Text("Billno")
-                    Dim Qdt As Date = Date.ParseExact(DT, "yyyy-MM-dd", CultureInfo.InvariantCulture)
+                    Dim Qdt As Date = SalesDay(DT)
                     Dim Shid As Long
                     If Billno <> "" Then
                         Dim Old As Object = Scalar(Cn, "select sh_id from quothead where sh_no = @no and sh_brcod = @br and coalesce(sh_approvalflg, 0) = 0", "no", Billno, "br", Brcod)
@@ -565,7 +572,7 @@ Partial Public Class DBService
             Dim Brcod As String = B.Text("Brcod")
             Dim Lines As List(Of XmlData) = SalesRows(Orddet).FindAll(Function(X) X.Text("TRD_PC") <> "")
             If Lines.Count = 0 Then Return "Error No items"
-            Dim Rdt As Date = Date.ParseExact(DT, "yyyy-MM-dd", CultureInfo.InvariantCulture)
+            Dim Rdt As Date = SalesDay(DT)
             Using Cn As NpgsqlConnection = Connect(sCons)
                 Using Tr As NpgsqlTransaction = Cn.BeginTransaction()
                     Dim Br As DataRow = Fill(Cn, "select br_id, coalesce(br_prefix, '') as br_prefix, coalesce(br_sretno, 0) as br_sretno from brmas where br_cod = @br for update", "",
@@ -729,6 +736,22 @@ Partial Public Class DBService
             "e.ei_irn, e.ei_ackno, e.ei_ackdt, e.ei_qrcode from " & Hd & " h join einvoice e on e.ei_billno = h.sh_no and e.ei_billdt::date = h.sh_dt::date " &
             "where h.sh_dt::date between @f and @t and (@br = '' or h.sh_brcod = @br) and coalesce(e.ei_irn, '') <> '' and coalesce(h.sh_flg, '') <> 'C' order by h.sh_dt, h.sh_no",
             "f", Date.ParseExact(Trim(dtf), "yyyy-MM-dd", CultureInfo.InvariantCulture), "t", Date.ParseExact(Trim(dtt), "yyyy-MM-dd", CultureInfo.InvariantCulture), "br", Trim(Brcod))
+    End Function
+
+    ''' <summary>The delivery notes of branch Brcod to customer Cuscod not invoiced yet, for DCtoInv's pending list.</summary>
+    Public Function fvGetPENDINGDCFORBILLING(ByVal sC As String, ByVal Brcod As String, ByVal Cuscod As String) As DataSet
+        Return GetDataSet(sC, "select SH_NO, SH_DT, SH_ID, sh_ordno as LPO, coalesce(sh_orddt, sh_dt) as LPODATE, sh_rem as REMARK, sh_disper as DISCOUNT, SH_RC, " &
+            "sh_mobile as SH_MOB, SH_SHIP1, SH_SHIP2, SH_SHIP3, '' as SH_WORKORDERNO, '' as SH_NOTES, '' as SH_CURCOD, '' as SH_CURNAME, 0 as SH_CURRATE, 0 as SH_EXPORT, " &
+            "0 as SH_DECPOS from dcsalhead where sh_brcod = @br and sh_cucod = @cu and coalesce(sh_conflg, 0) = 0 and coalesce(sh_flg, '') <> 'C' order by sh_dt, sh_id",
+            "br", Trim(Brcod), "cu", Trim(Cuscod))
+    End Function
+
+    ''' <summary>The lines of delivery note Id with their products, for DCtoInv to bill.</summary>
+    Public Function fvGetPENDINGDCDETAILFORBILLING(ByVal sC As String, ByVal Id As Double) As DataSet
+        Return GetDataSet(sC, "select d.SD_ID, d.SD_PC, p.PM_NM, p.PM_BARCODE, d.SD_QTY, coalesce(nullif(d.sd_bun, 0), 1) as SD_BUN, d.SD_FRQ, d.SD_SRT, " &
+            "coalesce(nullif(d.sd_un, 0), 1) as SD_UN, d.SD_MRP, d.SD_DISPER, p.PM_TPS, d.SD_AMT, d.SD_STID, p.PM_INV, d.SD_DISAMT, d.SD_LCOST, d.SD_DES, p.PM_CESS, " &
+            "p.PM_CESS2, p.PM_ID, d.SD_UOM, '' as SD_REM2, '' as SD_REM3 from dcsaldet d join promas p on p.pm_id = d.sd_pmid " &
+            "where d.sd_shid = @id and coalesce(d.sd_conflg, 0) = 0 order by d.sd_slno", "id", CLng(Id))
     End Function
 
     Private Shared Function SalesTxt(ByVal Row As XmlNode, ByVal Name As String) As String

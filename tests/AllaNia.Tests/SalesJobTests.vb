@@ -113,7 +113,8 @@ Public Class SalesJobTests
     Private Shared Function Bill(code As String, qty As Double, rate As Double) As String
         Dim b As New ClassBilling With {.Billtype = 0, .Brcod = "HO", .Crcode = "C001", .Rc = "R01", .Tot = qty * rate, .Netamt = qty * rate, .BillDate = m_Date,
                                         .Orddet = "<NewDataSet><Table><TRD_PC>" & code & "</TRD_PC><TRD_QTY>" & qty & "</TRD_QTY><TRD_BUN>1</TRD_BUN><TRD_SRT>" & rate & "</TRD_SRT></Table></NewDataSet>",
-                                        .Paydet = "", .Offerdet = "", .AddLessDet = ""}
+                                        .Paydet = "<NewDataSet><Table><PAY_COD>C001</PAY_COD><PAY_RATE>" & qty * rate & "</PAY_RATE><PAY_QTY>1</PAY_QTY><PAY_AMT>" & qty * rate & "</PAY_AMT></Table></NewDataSet>",
+                                        .Offerdet = "", .AddLessDet = ""}
         Dim msg As String = ""
         Call New ClassBillingFn().UpdateOFFERBill(b, msg)
         Assert.True(b.Billno <> "", msg)
@@ -270,6 +271,73 @@ Public Class SalesJobTests
                    Srv.UPDATEEINVOICEKSA(r.Billno, Format(m_Date, "yyyy-MM-dd"), "S2CRN" & r.Billno, "QR", "S2ACK", m_Date, "", 0, "", "", m_Constring)
                    Dim f = Screens.OpenFrom(Of ECRN)(m.Ecrncopy)
                    Assert.Equal("S2CRN" & r.Billno, CStr(Listed(f).Select("ei_irn = 'S2CRN" & r.Billno & "'").Single()("ei_irn")))
+                   Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub A_delivery_note_is_invoiced_through_DC_to_invoice()
+        Ui.Run(Sub()
+                   Dim m = T2.Admin()
+                   Product("S2DI", 11, 20)
+                   Dim dc As New ClassBilling With {.Billtype = 2, .Brcod = "HO", .Crcode = "C001", .Rc = "R01", .Tot = 22, .Netamt = 22, .BillDate = m_Date,
+                                                    .Orddet = "<NewDataSet><Table><TRD_PC>S2DI</TRD_PC><TRD_QTY>2</TRD_QTY><TRD_BUN>1</TRD_BUN><TRD_SRT>11</TRD_SRT></Table></NewDataSet>",
+                                                    .Paydet = "", .Offerdet = "", .AddLessDet = ""}
+                   Dim msg As String = ""
+                   Call New ClassBillingFn().UpdateOFFERBill(dc, msg)
+                   Assert.True(dc.Billno <> "", msg)
+                   Dim f = Screens.OpenFrom(Of DCtoInv)(m.DCToInvoiceToolStripMenuItem)
+                   f.TxtCrCode.Text = "C001"
+                   Screens.Validate(f, "TxtCrCode_Validating")
+                   f.CmdCust.PerformClick()
+                   Dim pend = CType(f.DgvPend.DataSource, DataTable)
+                   ' Under Mono the grid shows a column added to its table after binding (Sel) only when bound again.
+                   f.DgvPend.DataSource = Nothing
+                   f.DgvPend.DataSource = pend
+                   pend.Select("DCNo = '" & dc.Billno & "'").Single()("Sel") = True
+                   f.DgvPend.CurrentCell = f.DgvPend.Rows(pend.Rows.IndexOf(pend.Select("DCNo = '" & dc.Billno & "'").Single())).Cells(0)
+                   f.BtnPexit.PerformClick()
+                   Assert.Equal("S2DI", f.KtFlex1.TextMatrix(1, 1))
+                   Assert.Equal(22.0, Val(f.LblNet.Text))
+                   f.TxtRc.Text = "R01"
+                   Ui.CloseModalForms = True
+                   Try
+                       f.BtnPrint.PerformClick()
+                   Finally
+                       Ui.CloseModalForms = False
+                   End Try
+                   Assert.Equal("1", Screens.Scalar("select sh_conflg from dcsalhead where sh_no = '" & dc.Billno & "' and sh_brcod = 'HO'"))
+                   Assert.Equal("22", Screens.Scalar("select h.sh_amt from salhead h join saldet d on d.sd_shid = h.sh_id where d.sd_pc = 'S2DI' order by h.sh_id desc"))
+                   Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub An_offer_on_a_product_is_applied_to_a_POS_bill()
+        Ui.Run(Sub()
+                   Dim m = T2.Admin()
+                   Product("S2OF", 50, 40)
+                   Dim Srv As New DBService.DBService With {.Url = m_URL}
+                   For Each s In {"insert into offermas (om_name, om_typ, om_ptyp, om_pmcod, om_qty, om_amt, om_dis, om_dtf, om_dtt) select 'S2 OFFER', 1, 0, '', 0, 0, 10, current_date - 1, current_date + 1 where not exists (select 1 from offermas where om_name = 'S2 OFFER')",
+                                  "insert into offerlink (ol_omid, ol_typ, ol_code, ol_name) select om_id, 0, 'S2OF', 'ITEM S2OF' from offermas where om_name = 'S2 OFFER' and not exists (select 1 from offerlink where ol_code = 'S2OF')"}
+                       Assert.True(Srv.fbUPDAquery(m_InvConstring, s, "", ""), s)
+                   Next
+                   Dim p = Screens.OpenFrom(Of POSNEW)(m.POSBillingToolStripMenuItem)
+                   p.TxtRc.Text = "R01"
+                   p.TxtPc.Text = "S2OF"
+                   Screens.Validate(p, "TxtPc_Validating")
+                   Screens.Handler(p, "BtnPayCash_Click", p, EventArgs.Empty)
+                   Assert.Equal(45.0, Val(p.Lblnet.Text))
+                   p.TxtCashPaid.Text = "45"
+                   Ui.CloseModalForms = True
+                   Try
+                       Screens.Handler(p, "BtnCashOk_Click", p, EventArgs.Empty)
+                   Finally
+                       Ui.CloseModalForms = False
+                   End Try
+                   Dim bill = T2.Q("select h.sh_id, d.sd_disper from salhead h join saldet d on d.sd_shid = h.sh_id where d.sd_pc = 'S2OF' order by h.sh_id desc").Rows(0)
+                   Assert.Equal(10.0, CDbl(bill("sd_disper")))
+                   Assert.Equal("S2 OFFER", Screens.Scalar("select so_name from saloffer where so_shid = " & bill("sh_id").ToString()))
                    Close()
                End Sub)
     End Sub

@@ -81,7 +81,7 @@ Namespace allaNia
             ' header details of each note, such as currency, rate, export flag and decimal places,
             ' on the row.
             With DgvPend.Columns
-                .Item("id").Visible = False
+                .Item("Id").Visible = False
                 .Item("REMARK").Visible = False
                 .Item("DISCOUNT").Visible = False
                 .Item("RC").Visible = False

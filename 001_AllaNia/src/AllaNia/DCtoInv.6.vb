@@ -125,6 +125,9 @@ Partial Public Class DCtoInv
             Next
 
         Next
+        For Each C As String In New String() {"Description", "qty", "Amount", "OM_ID", "oe_pmcod", "om_name", "om_pmcod", "om_amt", "om_qty", "om_dis", "om_typ", "oe_qty", "oe_srt"}
+            If Not OfferDt3.Columns.Contains(C) Then OfferDt3.Columns.Add(New DataColumn(C, GetType(String)))
+        Next
 
         For Each dro As DataRow In OfferDt2.Rows
             ' Reset for each offer so values from the previous offer do not carry over. If no grid

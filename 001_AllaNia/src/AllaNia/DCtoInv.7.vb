@@ -11,12 +11,12 @@ Partial Public Class DCtoInv
         ClearFlex()
         For z = 0 To DgvPend.Rows.Count - 1
             If DgvPend.Rows(z).Cells("Sel").Value = True Then
-                RctDataFn.GetDcPendingDetailforbilling(Dt, rnull(DgvPend.Rows(z).Cells("ID").Value))
+                RctDataFn.GetDcPendingDetailforbilling(Dt, rnull(DgvPend.Rows(z).Cells("Id").Value))
                 For Each r As DataRow In Dt.Rows
                     ' Header fields are rewritten for every line, so when several notes are
                     ' selected the last one's header wins.
                     txtorderno.Text = RnullS(DgvPend.Rows(z).Cells("LPO").Value)
-                    DtpOrdt.Text = Rnulld(DgvPend.Rows(z).Cells("LPODATE").Value)
+                    DtpOrdt.Value = Rnulld(DgvPend.Rows(z).Cells("LPODATE").Value)
                     TxtRemark.Text = RnullS(DgvPend.Rows(z).Cells("REMARK").Value)
                     TxtDisper.Text = rnull(DgvPend.Rows(z).Cells("DISCOUNT").Value)
                     TxtShip1.Text = RnullS(DgvPend.Rows(z).Cells("SHIP1").Value)
@@ -73,7 +73,7 @@ Partial Public Class DCtoInv
                         .TextMatrix(.Rows - 1, 23) = CStr(rnull(r("PM_ID")))
                         .TextMatrix(.Rows - 1, 24) = CStr(rnull(r("SD_UN")))
                         .TextMatrix(.Rows - 1, 26) = RnullS(r("SD_UOM"))
-                        .TextMatrix(.Rows - 1, 27) = CStr(rnull(DgvPend.Rows(z).Cells("ID").Value))
+                        .TextMatrix(.Rows - 1, 27) = CStr(rnull(DgvPend.Rows(z).Cells("Id").Value))
                         .TextMatrix(.Rows - 1, 28) = CStr(rnull(r("SD_ID")))
                         .TextMatrix(.Rows - 1, 29) = RnullS(r("SD_REM2"))
                         .TextMatrix(.Rows - 1, 30) = RnullS(r("SD_REM3"))
