@@ -8,6 +8,10 @@
 ' The stock statement, ledger and movement and the non-moving items take the stock's movements from
 ' the sales and delivery note lines (sql/accounts.Sales.sql) and the posted stock adjustments
 ' (sql/accounts.Purchase.sql); the indent report reads the branch indents (sql/accounts.Purchase.sql).
+' The purchase order, purchase and purchase return registers read the purchase orders (lpohead,
+' lpodet), the posted GRNs (rcthead, rctdet) and purchase returns (prethead, pretdet) of
+' sql/accounts.Purchase.sql; the pending transfers the branch transfers (tfrhead, sql/accounts.Sales.sql);
+' the updated PDT stock report the posted physical stock entries (stkentry, stkentrydet).
 Imports System.Xml
 Imports Npgsql
 
@@ -77,9 +81,11 @@ Partial Public Class DBService
         End Using
     End Function
 
-    ' The list a stock report is chosen by: C companies (PM_CC), G groups (PM_IG), T sub groups (PM_SG).
+    ' The list a stock report is chosen by: C companies (PM_CC), G groups (PM_IG), T sub groups (PM_SG);
+    ' S the suppliers a request for proposal goes to (RFP).
     Private Function StockListOf(ByVal Opt As String) As String()
         Select Case UCase(Trim(Opt))
+            Case "S" : Return New String() {"(select * from acmas where ac_untyp = 'SC') s", "ac_cod", "ac_nm", ""}
             Case "G" : Return New String() {"genmas", "ge_cod", "ge_nm", "pm_ig"}
             Case "T" : Return New String() {"sgroup", "sg_cod", "sg_nm", "pm_sg"}
             Case Else : Return New String() {"commas", "cm_cod", "cm_nm", "pm_cc"}
@@ -301,6 +307,233 @@ Partial Public Class DBService
             "left join promas cp on cp.pm_cod = c.co_pmcod left join promas ip on ip.pm_cod = cd.cd_pmcod " &
             "where d.sd_dt >= @f and d.sd_dt < @t and (@bc = '' or d.sd_brcod = @bc) order by c.co_pmcod, d.sd_dt, d.sd_no, d.sd_id, cd.cd_slno",
             "f", StmDate(dtf), "t", StmDate(dtt).AddDays(1), "bc", UCase(Trim(Brcod)))
+    End Function
+#End Region
+
+#Region "Purchase order and adhoc registers"
+    ''' <summary>
+    ''' The purchase orders' lines (lpohead, lpodet of sql/accounts.Purchase.sql) dated DTF to Dtto in
+    ''' branch Brcod; Opt 0 every order, 1 the pending ones, 2 the approved ones.
+    ''' </summary>
+    Public Function fvGetLPOReport(ByVal SC As String, ByVal DTF As String, ByVal Dtto As String, ByVal Brcod As String, ByVal Opt As Integer) As DataSet
+        Return GetDataSet(SC, "select h.bi_no, h.bi_vno, h.bi_dt, a.ac_nm, d.bi_sno, d.bi_pmcod, p.pm_nm, p.pm_un, d.bi_qty, d.bi_frq, d.bi_rt, " &
+            "coalesce(nullif(d.bi_amt, 0), d.bi_qty * coalesce(d.bi_rt, 0) - coalesce(d.bi_disamt, 0)) as bi_amt, " &
+            "case when h.bi_flg = 'A' then 'Approved' else 'Pending' end as bi_status " &
+            "from lpohead h join lpodet d on d.bi_vno = h.bi_vno left join promas p on p.pm_cod = d.bi_pmcod left join acmas a on a.ac_cod = h.bi_sucod " &
+            "where h.bi_dt >= @f and h.bi_dt < @t and h.bi_brcod = @bc " &
+            "and (@opt = 0 or (@opt = 1 and h.bi_flg <> 'A') or (@opt = 2 and h.bi_flg = 'A')) order by h.bi_dt, h.bi_vno, d.bi_sno",
+            "f", StmDate(DTF), "t", StmDate(Dtto).AddDays(1), "bc", UCase(Trim(Brcod)), "opt", Opt)
+    End Function
+
+    ''' <summary>
+    ''' The consolidated PO (PoAnalysis): for the products of company Code (Opt 0, the list's one
+    ''' entry, Companywise; "" every company), their sales (saldet) in branch Brcod ("" every branch)
+    ''' from Dtf to Dtt (sq) and in the current month (CDTF to CDTT), the last month, the month before
+    ''' and the last 3, 6 and 12 months, their stock (stomas) and their quantity on pending purchase
+    ''' orders (lpohead, lpodet), in packs; qty is what to order to cover into days at the period's
+    ''' daily sales (over range days) beyond the stock and the pending orders. All 0 lists only the
+    ''' products sold in the period.
+    ''' </summary>
+    Public Function fvRPTPOANALYSIS(ByVal sc As String, ByVal Dtf As String, ByVal Brcod As String, ByVal Dtt As String, ByVal range As Integer, ByVal into As Double, ByVal All As Integer, ByVal DTF1 As String, ByVal DTT1 As String, ByVal DTF2 As String, ByVal DTT2 As String, ByVal CDTF As String, ByVal CDTT As String, ByVal DTF3 As String, ByVal DTT3 As String, ByVal DTF6 As String, ByVal DTT6 As String, ByVal DTF12 As String, ByVal DTT12 As String, ByVal Opt As Integer, ByVal Code As String) As DataSet
+        Dim W As New List(Of Object)
+        Dim Cols As New List(Of String)
+        For Each P As String() In {New String() {"sq", Dtf, Dtt}, New String() {"cms", CDTF, CDTT}, New String() {"lms1", DTF1, DTT1}, New String() {"lms2", DTF2, DTT2},
+                                   New String() {"lms3", DTF3, DTT3}, New String() {"lms6", DTF6, DTT6}, New String() {"lms12", DTF12, DTT12}}
+            Cols.Add("sum(case when d.sd_dt >= @" & P(0) & "f and d.sd_dt < @" & P(0) & "t then d.sd_qty else 0 end) as " & P(0))
+            W.AddRange(New Object() {P(0) & "f", StmDate(P(1)), P(0) & "t", StmDate(P(2)).AddDays(1)})
+        Next
+        W.AddRange(New Object() {"bc", UCase(Trim(Brcod)), "code", Trim(Code), "opt", Opt, "all", All, "range", Math.Max(range, 1), "into", into})
+        Return GetDataSet(sc, "select pm_cod, pm_nm, pm_un, sq, stk, po, cms, lms1, lms2, lms3, lms6, lms12, " &
+            "greatest(ceil(sq / @range * @into) - stk - po, 0) as qty from (" &
+            "select p.pm_cod, p.pm_nm, coalesce(nullif(p.pm_un, 0), 1) as pm_un, " &
+            "coalesce(s.sq, 0) / coalesce(nullif(p.pm_un, 0), 1) as sq, coalesce(s.cms, 0) / coalesce(nullif(p.pm_un, 0), 1) as cms, " &
+            "coalesce(s.lms1, 0) / coalesce(nullif(p.pm_un, 0), 1) as lms1, coalesce(s.lms2, 0) / coalesce(nullif(p.pm_un, 0), 1) as lms2, " &
+            "coalesce(s.lms3, 0) / coalesce(nullif(p.pm_un, 0), 1) as lms3, coalesce(s.lms6, 0) / coalesce(nullif(p.pm_un, 0), 1) as lms6, " &
+            "coalesce(s.lms12, 0) / coalesce(nullif(p.pm_un, 0), 1) as lms12, " &
+            "coalesce((select sum(st.st_qty) from stomas st where st.st_cod = p.pm_cod and (@bc = '' or st.st_brcod = @bc)), 0) / coalesce(nullif(p.pm_un, 0), 1) as stk, " &
+            "coalesce((select sum(l.bi_qty) from lpodet l join lpohead h on h.bi_vno = l.bi_vno where l.bi_pmcod = p.pm_cod and h.bi_flg <> 'A' " &
+            "and (@bc = '' or h.bi_brcod = @bc)), 0) as po " &
+            "from promas p left join (select d.sd_pc, " & String.Join(", ", Cols) & " from saldet d where (@bc = '' or d.sd_brcod = @bc) group by d.sd_pc) s on s.sd_pc = p.pm_cod " &
+            "where (@opt <> 0 or @code = '' or p.pm_cc = @code) and (@all = 1 or coalesce(s.sq, 0) <> 0)) x order by pm_nm",
+            W.ToArray())
+    End Function
+    ''' <summary>
+    ''' The adhoc pending register: the stock a sale beyond the stock added to the branch (stomas rows
+    ''' whose ST_MI, the quantity sold without stock in loose units, is still above 0) dated Dtfr to
+    ''' Dtto in branch Brcod, in packs, with its value at the purchase rate.
+    ''' </summary>
+    Public Function fvGetAdhocregister(ByVal S As String, ByVal Dtfr As String, ByVal Dtto As String, ByVal Brcod As String) As DataSet
+        Return GetDataSet(S, "select s.st_dt, s.st_cod, p.pm_nm, coalesce(nullif(p.pm_un, 0), 1) as pm_un, " &
+            "s.st_mi::text::float8 / coalesce(nullif(p.pm_un, 0), 1) as st_mi, s.st_prt, " &
+            "s.st_mi::text::float8 / coalesce(nullif(p.pm_un, 0), 1) * coalesce(s.st_prt, 0) as st_value " &
+            "from stomas s left join promas p on p.pm_cod = s.st_cod " &
+            "where coalesce(nullif(trim(s.st_mi::text), ''), '0')::float8 > 0 and s.st_dt >= @f and s.st_dt < @t and s.st_brcod = @bc " &
+            "order by s.st_dt, s.st_cod, s.st_id",
+            "f", StmDate(Dtfr), "t", StmDate(Dtto).AddDays(1), "bc", UCase(Trim(Brcod)))
+    End Function
+
+    ''' <summary>
+    ''' The updated PDT stock report (UPDStocklist): the lines of the branch's physical stock entries
+    ''' (stkentry, stkentrydet of sql/accounts.Purchase.sql) posted (sh_uflg 'Y') and dated Dtf to
+    ''' Dtt: the count, the book stock the posting found, their difference and its value at the cost.
+    ''' </summary>
+    Public Function fvGetRPT_UPDATEDSTOCKLIST(ByVal sC As String, ByVal Brcod As String, ByVal Dtf As Date, ByVal Dtt As Date, ByVal Wusr As String, ByVal Wpwd As String) As DataSet
+        Return GetDataSet(StockCon(sC), "select h.sh_vn as ""EntryNo"", to_char(h.sh_dt, 'DD/MM/YYYY') as ""Date"", d.sd_pc as ""Code"", p.pm_nm as ""Product"", " &
+            "d.sd_qty as ""PhyQty"", coalesce(d.sd_bqty, 0) as ""BookQty"", d.sd_qty - coalesce(d.sd_bqty, 0) as ""Difference"", coalesce(d.sd_rate, 0) as ""Rate"", " &
+            "(d.sd_qty - coalesce(d.sd_bqty, 0)) * coalesce(d.sd_rate, 0) as ""Value"" from stkentry h join stkentrydet d on d.sd_vn = h.sh_vn and d.sd_brcod = h.sh_brcod " &
+            "left join promas p on p.pm_cod = d.sd_pc where h.sh_uflg = 'Y' and h.sh_dt >= @f and h.sh_dt < @t and h.sh_brcod = @bc order by h.sh_dt, h.sh_vn, d.sd_sno, d.sd_id",
+            "f", Dtf.Date, "t", Dtt.Date.AddDays(1), "bc", UCase(Trim(Brcod)))
+    End Function
+#End Region
+
+#Region "Purchase and purchase return registers (GRN and return tables)"
+    ' The purchase bills (GRN, rcthead of sql/accounts.Purchase.sql, cancelled ones left out) of branch
+    ' @bc dated @f to @t; the register's type is 1 a purchase, 2 a transfer, 3 an international
+    ' purchase (the entry's type, 0 to 2, plus one, in the order of the register's type list).
+    Private Const PurBillHeads As String = "select h.rh_id, h.rh_dt, h.rh_grn, h.rh_rn, h.rh_bdt, h.rh_sup as su_cod, a.ac_nm as su_nm, " &
+        "h.rh_tot, h.rh_taxamt as rh_tax, h.rh_disamt, h.rh_add, h.rh_less, 0::float8 as rh_adj, h.rh_coi, coalesce(h.rh_typ, 0) + 1 as rh_typ, " &
+        "h.rh_curcod, h.rh_currate from rcthead h left join acmas a on a.ac_cod = h.rh_sup " &
+        "where coalesce(h.rh_flg, '') <> 'C' and h.rh_dt >= @f and h.rh_dt < @t and h.rh_brcod = @bc "
+
+    ''' <summary>The purchase register: the GRNs of the branch in the dates (PurchaseRegNew).</summary>
+    Public Function fvGetPurgchagereg(ByVal Scon As String, ByVal Dtfr As String, ByVal Dtto As String, ByVal Brcod As String, ByVal Wsname As String, ByVal WsPwd As String) As DataSet
+        Return GetDataSet(StockCon(Scon), PurBillHeads & "order by h.rh_dt, h.rh_id",
+            "f", StmDate(Dtfr), "t", StmDate(Dtto).AddDays(1), "bc", UCase(Trim(Brcod)))
+    End Function
+
+    ''' <summary>The lines of GRN iD of branch brcod, with the product's name, barcode and selling tax and the head's totals (DcPending spreads them over the lines).</summary>
+    Public Function fvGetPurgchageregdet(ByVal Scon As String, ByVal iD As Double, ByVal brcod As String, ByVal Usr As String, ByVal Pwd As String) As DataSet
+        Return GetDataSet(StockCon(Scon), "select d.rd_pc, p.pm_nm, d.rd_prt, d.rd_srt, d.rd_mrp, d.rd_nrt, d.rd_qty, d.rd_tot as rd_amt, d.rd_disamt, d.rd_taxamt, " &
+            "d.rd_frq, 0::float8 as rd_repl, 0::float8 as rd_sho, d.rd_batch as rd_bn, d.rd_ptax, d.rd_tps as rd_tpsp, d.rd_grn, d.rd_bun, p.pm_uom as rd_unp, p.pm_barcode, " &
+            "h.rh_tot, h.rh_disamt, h.rh_add, h.rh_less, h.rh_exp, 0::float8 as rh_fri from rctdet d join rcthead h on h.rh_id = d.rd_rhid " &
+            "left join promas p on p.pm_cod = d.rd_pc where h.rh_id = @id and h.rh_brcod = @bc order by d.rd_sno, d.rd_id",
+            "id", CInt(iD), "bc", UCase(Trim(brcod)))
+    End Function
+
+    ''' <summary>
+    ''' The purchase returns (prethead, cancelled ones left out) of branch Brcod dated Dtfr to Dtto,
+    ''' in the purchase register's columns; the return's number stands in rh_grn, its type is its
+    ''' entry's (tprethead), plus one.
+    ''' </summary>
+    Public Function fvGetPurchaseRetreg(ByVal Scon As String, ByVal Dtfr As String, ByVal Dtto As String, ByVal Brcod As String, ByVal Wsname As String, ByVal WsPwd As String) As DataSet
+        Return GetDataSet(StockCon(Scon), "select h.rh_id, h.rh_dt, h.rh_no as rh_grn, h.rh_rn, h.rh_bdt, h.rh_sup as su_cod, a.ac_nm as su_nm, h.rh_tot, " &
+            "h.rh_taxamt as rh_tax, h.rh_disamt, h.rh_add, h.rh_less, 0::float8 as rh_adj, 0::float8 as rh_coi, coalesce(t.trh_typ, 0) + 1 as rh_typ " &
+            "from prethead h left join acmas a on a.ac_cod = h.rh_sup left join tprethead t on t.trh_vn = h.rh_vn " &
+            "where coalesce(h.rh_flg, '') <> 'C' and h.rh_dt >= @f and h.rh_dt < @t and h.rh_brcod = @bc order by h.rh_dt, h.rh_id",
+            "f", StmDate(Dtfr), "t", StmDate(Dtto).AddDays(1), "bc", UCase(Trim(Brcod)))
+    End Function
+
+    ''' <summary>The lines of purchase return iD of branch brcod; the selling rate, net rate and batch are its stock batch's.</summary>
+    Public Function fvGetPurchaseretregdet(ByVal Scon As String, ByVal iD As Double, ByVal brcod As String, ByVal Usr As String, ByVal Pwd As String) As DataSet
+        Return GetDataSet(StockCon(Scon), "select d.rd_pc, p.pm_nm, d.rd_prt, s.st_srt as rd_srt, d.rd_mrp, coalesce(s.st_nrt, d.rd_prt) as rd_nrt, d.rd_qty, " &
+            "d.rd_tot as rd_amt, d.rd_disamt, d.rd_taxamt, d.rd_frq, 0::float8 as rd_repl, s.st_bn as rd_bn, d.rd_ptax, p.pm_tps as rd_tpsp " &
+            "from pretdet d join prethead h on h.rh_id = d.rd_rhid left join promas p on p.pm_cod = d.rd_pc left join stomas s on s.st_id = d.rd_stid " &
+            "where h.rh_id = @id and h.rh_brcod = @bc order by d.rd_sno, d.rd_id",
+            "id", CInt(iD), "bc", UCase(Trim(brcod)))
+    End Function
+
+    ' The lines of the GRNs of branch @bc dated @f to @t, of supplier @sup ("" every one), with the
+    ' head's number, dates and supplier and the product's company, group and sub group.
+    Private Const PurBillLines As String = "select h.rh_id, h.rh_grn, h.rh_dt, h.rh_rn, h.rh_bdt, h.rh_sup as su_cod, a.ac_nm as su_nm, d.rd_sno, " &
+        "d.rd_pc as pm_cod, p.pm_nm, coalesce(nullif(p.pm_un, 0), 1) as pm_un, d.rd_prt, d.rd_srt, d.rd_nrt, d.rd_mrp, d.rd_qty, d.rd_frq, d.rd_tot, d.rd_disamt as rd_dis, " &
+        "d.rd_taxamt as rd_tax, d.rd_ptax, cm.cm_nm, ge.ge_nm, sg.sg_nm " &
+        "from rcthead h join rctdet d on d.rd_rhid = h.rh_id left join acmas a on a.ac_cod = h.rh_sup left join promas p on p.pm_cod = d.rd_pc " &
+        "left join commas cm on cm.cm_cod = p.pm_cc left join genmas ge on ge.ge_cod = p.pm_ig left join sgroup sg on sg.sg_cod = p.pm_sg " &
+        "where coalesce(h.rh_flg, '') <> 'C' and h.rh_dt >= @f and h.rh_dt < @t and h.rh_brcod = @bc and (@sup = '' or h.rh_sup = @sup) "
+
+    ''' <summary>
+    ''' The bill-wise purchase (PurchaseBillWise): for each GRN of the dates, branch and supplier a
+    ''' head row (FLG *: the GRN number, the supplier, bill number and date) and its lines with the
+    ''' margin of the selling rate over the net rate and the product's stock in the branch now.
+    ''' </summary>
+    Public Function fvGetPurchaseBillwise(ByVal Scon As String, ByVal dtf As String, ByVal Dtt As String, ByVal Sup As String, ByVal Brcod As String, ByVal Wusr As String, ByVal Wpwd As String) As DataSet
+        Return GetDataSet(Scon, "select Slno, FLG, PM_COD, PM_NM, RD_PRT, RD_SRT, RD_NRT, RD_MRP, RD_MAR, RD_QTY, ST_QTY, RD_FRQ, RD_DIS, RD_TAX, CM_NM, GE_NM, SG_NM from (" &
+            "select distinct rh_dt as o1, rh_id as o2, 0 as o3, null::int as Slno, '*'::citext as FLG, rh_grn as PM_COD, " &
+            "(coalesce(su_nm, '') || ' / ' || coalesce(rh_rn, '') || ' / ' || coalesce(to_char(rh_bdt, 'DD/MM/YYYY'), ''))::citext as PM_NM, " &
+            "null::float8 as RD_PRT, null::float8 as RD_SRT, null::float8 as RD_NRT, null::float8 as RD_MRP, null::float8 as RD_MAR, null::float8 as RD_QTY, " &
+            "null::float8 as ST_QTY, null::float8 as RD_FRQ, null::float8 as RD_DIS, null::float8 as RD_TAX, null::citext as CM_NM, null::citext as GE_NM, null::citext as SG_NM " &
+            "from (" & PurBillLines & ") l union all select rh_dt, rh_id, rd_sno, rd_sno, ''::citext, pm_cod, pm_nm, rd_prt, rd_srt, rd_nrt, rd_mrp, " &
+            "case when coalesce(rd_nrt, 0) = 0 then 0 else round(((rd_srt - rd_nrt) * 100 / rd_nrt)::numeric, 2)::float8 end, rd_qty, " &
+            "(select coalesce(sum(s.st_qty), 0) from stomas s where s.st_cod = l.pm_cod and s.st_brcod = @bc) / pm_un, rd_frq, rd_dis, rd_tax, cm_nm, ge_nm, sg_nm " &
+            "from (" & PurBillLines & ") l) x order by o1, o2, o3",
+            "f", StmDate(dtf), "t", StmDate(Dtt).AddDays(1), "bc", UCase(Trim(Brcod)), "sup", UCase(Trim(Sup)))
+    End Function
+
+    ''' <summary>The bill-wise purchase for its printed report: one row per GRN line with the head's columns (SU_COD, which the report selects on).</summary>
+    Public Function fvGetPurchaseBillwiseCry(ByVal Scon As String, ByVal dtf As String, ByVal Dtt As String, ByVal Sup As String, ByVal Brcod As String, ByVal Wusr As String, ByVal Wpwd As String) As DataSet
+        Return GetDataSet(Scon, "select rh_grn as ""RH_GRN"", rh_dt as ""RH_DT"", rh_rn as ""RH_RN"", rh_bdt as ""RH_BDT"", su_cod as ""SU_COD"", su_nm as ""SU_NM"", " &
+            "pm_cod as ""PM_COD"", pm_nm as ""PM_NM"", rd_qty as ""RD_QTY"", rd_frq as ""RD_FRQ"", rd_prt as ""RD_PRT"", rd_nrt as ""RD_NRT"", rd_srt as ""RD_SRT"", " &
+            "rd_mrp as ""RD_MRP"", rd_dis as ""RD_DIS"", rd_tax as ""RD_TAX"", rd_tot - coalesce(rd_dis, 0) + coalesce(rd_tax, 0) as ""RD_NET"" from (" & PurBillLines & ") l " &
+            "order by rh_dt, rh_id, rd_sno",
+            "f", StmDate(dtf), "t", StmDate(Dtt).AddDays(1), "bc", UCase(Trim(Brcod)), "sup", UCase(Trim(Sup)))
+    End Function
+
+    ' A GRN line (d of rctdet) in the detailed registers' columns.
+    Private Const PurRegLine As String = "d.rd_pc as ""Code"", p.pm_nm as ""Product"", d.rd_qty as ""Qty"", d.rd_frq as ""Free"", d.rd_bun as ""Pack"", " &
+        "d.rd_prt as ""Rate"", coalesce(d.rd_tot, 0) as ""Amount"", coalesce(d.rd_disamt, 0) as ""Discount"", coalesce(d.rd_taxamt, 0) as ""Tax"", " &
+        "coalesce(d.rd_tot, 0) - coalesce(d.rd_disamt, 0) + coalesce(d.rd_taxamt, 0) as ""Net"" "
+
+    ''' <summary>The bill-wise purchase register (PurchaseRegBillwise): every line of the branch's GRNs of the dates, with its GRN's number, date and supplier.</summary>
+    Public Function fvGetPurgchageregBillwise(ByVal Scon As String, ByVal Dtfr As String, ByVal Dtto As String, ByVal Brcod As String, ByVal Wsname As String, ByVal WsPwd As String) As DataSet
+        Return GetDataSet(StockCon(Scon), "select h.rh_grn as ""BillNo"", to_char(h.rh_dt, 'DD/MM/YYYY') as ""Date"", coalesce(a.ac_nm, h.rh_sup) as ""Party"", " & PurRegLine &
+            "from rcthead h join rctdet d on d.rd_rhid = h.rh_id left join acmas a on a.ac_cod = h.rh_sup left join promas p on p.pm_cod = d.rd_pc " &
+            "where coalesce(h.rh_flg, '') <> 'C' and h.rh_dt >= @f and h.rh_dt < @t and h.rh_brcod = @bc order by h.rh_dt, h.rh_id, d.rd_sno, d.rd_id",
+            "f", StmDate(Dtfr), "t", StmDate(Dtto).AddDays(1), "bc", UCase(Trim(Brcod)))
+    End Function
+
+    ' The branch's international purchases (GRN type 2, as the entry's type list has it) of the dates.
+    Private Const ImportBills As String = "from rcthead h left join acmas a on a.ac_cod = h.rh_sup left join currencymas c on c.c_cod = h.rh_curcod " &
+        "where coalesce(h.rh_flg, '') <> 'C' and h.rh_typ = 2 and h.rh_dt >= @f and h.rh_dt < @t and h.rh_brcod = @bc "
+
+    ''' <summary>The import purchase register (ImportPuReg): one row per international purchase, in local money and in its currency.</summary>
+    Public Function fvGetImportPurreg(ByVal Scon As String, ByVal Dtfr As String, ByVal Dtto As String, ByVal Brcod As String, ByVal Wsname As String, ByVal WsPwd As String) As DataSet
+        Return GetDataSet(Scon, "select h.rh_grn as ""GRN"", to_char(h.rh_dt, 'DD/MM/YYYY') as ""Date"", h.rh_rn as ""BillNo"", coalesce(a.ac_nm, h.rh_sup) as ""Supplier"", " &
+            "c.c_nm as ""Currency"", h.rh_currate as ""CurRate"", coalesce(h.rh_tot, 0) as ""Amount"", coalesce(h.rh_disamt, 0) as ""Discount"", coalesce(h.rh_taxamt, 0) as ""Tax"", " &
+            "coalesce(h.rh_add, 0) - coalesce(h.rh_less, 0) + coalesce(h.rh_exp, 0) as ""Charges"", " &
+            "coalesce(h.rh_tot, 0) - coalesce(h.rh_disamt, 0) + coalesce(h.rh_taxamt, 0) + coalesce(h.rh_add, 0) - coalesce(h.rh_less, 0) + coalesce(h.rh_exp, 0) as ""Net"", " &
+            "case when coalesce(h.rh_currate, 0) = 0 then null else (coalesce(h.rh_tot, 0) - coalesce(h.rh_disamt, 0)) / h.rh_currate end as ""ForeignValue"" " &
+            ImportBills & "order by h.rh_dt, h.rh_id",
+            "f", StmDate(Dtfr), "t", StmDate(Dtto).AddDays(1), "bc", UCase(Trim(Brcod)))
+    End Function
+
+    ''' <summary>The import purchase register, detailed: every line of the international purchases, with its GRN's number, date and supplier.</summary>
+    Public Function fvGetimportPurchaseDetailed(ByVal Scon As String, ByVal Dtfr As String, ByVal Dtto As String, ByVal Brcod As String, ByVal Wsname As String, ByVal WsPwd As String) As DataSet
+        Return GetDataSet(Scon, "select h.rh_grn as ""GRN"", to_char(h.rh_dt, 'DD/MM/YYYY') as ""Date"", coalesce(a.ac_nm, h.rh_sup) as ""Supplier"", c.c_nm as ""Currency"", " &
+            PurRegLine & "from rctdet d join (select h.* " & ImportBills & ") h on h.rh_id = d.rd_rhid left join acmas a on a.ac_cod = h.rh_sup " &
+            "left join currencymas c on c.c_cod = h.rh_curcod left join promas p on p.pm_cod = d.rd_pc order by h.rh_dt, h.rh_id, d.rd_sno, d.rd_id",
+            "f", StmDate(Dtfr), "t", StmDate(Dtto).AddDays(1), "bc", UCase(Trim(Brcod)))
+    End Function
+
+    ''' <summary>
+    ''' The transfers pending update (UnUpdReg): the branch's transfers (tfrhead) of the dates that the
+    ''' branch they went to has not yet taken in: no GRN of that branch (rcthead) holds the transfer's
+    ''' number as its bill number with the sending branch's account (BR_ACCOD) as supplier, as the
+    ''' purchase entry's import fills them in.
+    ''' </summary>
+    Public Function fvGetUNUPDTFR(ByVal Scon As String, ByVal Dtfr As String, ByVal Dtto As String, ByVal Brcod As String, ByVal Wsname As String, ByVal WsPwd As String) As DataSet
+        Return GetDataSet(StockCon(Scon), "select h.sh_no as ""BillNo"", to_char(h.sh_dt, 'DD/MM/YYYY') as ""Date"", h.sh_cucod as ""ToBranch"", b.br_nm as ""Branch"", " &
+            "coalesce(h.sh_amt, 0) - coalesce(h.sh_disamt, 0) + coalesce(h.sh_tax, 0) + coalesce(h.sh_cess, 0) as ""Amount"", h.sh_usr as ""User"" " &
+            "from tfrhead h left join brmas b on b.br_cod = h.sh_cucod where h.sh_dt >= @f and h.sh_dt < @t and h.sh_brcod = @bc and coalesce(h.sh_flg, '') <> 'C' " &
+            "and not exists (select 1 from rcthead r where r.rh_brcod = h.sh_cucod and r.rh_rn = h.sh_no and coalesce(r.rh_flg, '') <> 'C' " &
+            "and r.rh_sup = (select s.br_accod from brmas s where s.br_cod = h.sh_brcod)) order by h.sh_dt, h.sh_id",
+            "f", StmDate(Dtfr), "t", StmDate(Dtto).AddDays(1), "bc", UCase(Trim(Brcod)))
+    End Function
+
+    ''' <summary>
+    ''' GSTR1 B2B's purchase returns (GSTR1B2B, Purchase Return box): the returns (prethead, cancelled
+    ''' ones left out) from FromDt to ToDt of branch Brcod ("" every branch) to suppliers with a
+    ''' GSTIN, one row per return and tax rate, in the columns of fvGetRptGstR1B2B. Unit does not narrow
+    ''' them: the returns carry no business unit.
+    ''' </summary>
+    Public Function fvGetRptGstPRETR1B2B(ByVal sConnStr As String, ByVal FromDt As String, ByVal ToDt As String, ByVal Brcod As String, ByVal Unit As Integer) As DataSet
+        Return GetDataSet(sConnStr, "select ad.ad_stno as cu_tin, a.ac_nm as cu_nm, h.rh_no as sh_no, h.rh_dt as sh_dt, " &
+            "coalesce(h.rh_tot, 0) - coalesce(h.rh_disamt, 0) + coalesce(h.rh_taxamt, 0) + coalesce(h.rh_add, 0) - coalesce(h.rh_less, 0) as sh_net, " &
+            "coalesce(ad.ad_state, '') as sh_place, 'N'::citext as sh_revch, 'Regular'::citext as sh_typ, ''::citext as ecomgstn, " &
+            "coalesce(d.rd_ptax, 0) as sd_stper, sum(coalesce(d.rd_tot, 0) - coalesce(d.rd_disamt, 0)) as sd_amt, 0::float8 as sd_cess " &
+            "from prethead h join pretdet d on d.rd_rhid = h.rh_id join acmas a on a.ac_cod = h.rh_sup join acaddress ad on ad.ad_acid = a.ac_id " &
+            "where coalesce(h.rh_flg, '') <> 'C' and h.rh_dt >= @f and h.rh_dt < @t and (@bc = '' or h.rh_brcod = @bc) and coalesce(trim(ad.ad_stno), '') <> '' " &
+            "group by h.rh_id, a.ac_nm, ad.ad_stno, ad.ad_state, d.rd_ptax order by h.rh_dt, h.rh_no, h.rh_id, d.rd_ptax",
+            "f", StmDate(FromDt), "t", StmDate(ToDt).AddDays(1), "bc", UCase(Trim(Brcod)))
     End Function
 #End Region
 

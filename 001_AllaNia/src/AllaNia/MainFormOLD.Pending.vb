@@ -141,32 +141,11 @@ Partial Public Class MainFormOLD
         M.Show()
     End Sub
 
-    ' from MainFormOLD.5.vb: PurchaseRegBillwise
-    Private Sub Bill_Wise_Purchase_Click(sender As Object, e As EventArgs) Handles Bill_Wise_Purchase.Click
-        Dim New_Billwise_purchase As New PurchaseRegBillwise()
-        New_Billwise_purchase.MdiParent = Me
-        New_Billwise_purchase.Show()
-    End Sub
-
     ' from MainFormOLD.5.vb: QTNRegNew
     Private Sub Quotation_Register_Click(sender As Object, e As EventArgs) Handles Quotation_Register.Click
         Dim Newquotationreg As New QTNRegNew
         Newquotationreg.MdiParent = Me
         Newquotationreg.Show()
-    End Sub
-
-    ' from MainFormOLD.5.vb: AdhocRegNew
-    Private Sub Adhoc_Pending_Register_Click(sender As Object, e As EventArgs) Handles Adhoc_Pending_Register.Click
-        Dim Nwadhoc As New AdhocRegNew
-        Nwadhoc.MdiParent = Me
-        Nwadhoc.Show()
-    End Sub
-
-    ' from MainFormOLD.5.vb: PackChange
-    Private Sub Pack_Change_Click(sender As Object, e As EventArgs) Handles Pack_Change.Click
-        Dim Newpackchangefrm As New PackChange
-        Newpackchangefrm.MdiParent = Me
-        Newpackchangefrm.Show()
     End Sub
 
     ' from MainFormOLD.5.vb: TfrRegisterNew
@@ -214,31 +193,6 @@ Partial Public Class MainFormOLD
     ' from MainFormOLD.5.vb: TfrRegDet
     Private Sub Transfer_Register_Detailed_Click(sender As Object, e As EventArgs) Handles Transfer_Register_Detailed.Click
         Dim n As New TfrRegDet()
-        n.MdiParent = Me
-        n.Show()
-    End Sub
-
-    ' from MainFormOLD.5.vb: StockEntry
-    ''' <summary>
-    ''' The PDT conversion entry opens StockEntry. The form name does not follow the menu name, so
-    ''' search by the Handles clause when tracing it.
-    ''' </summary>
-    Private Sub PDT_Conversion_Click(sender As Object, e As EventArgs) Handles PDT_Conversion.Click
-        Dim n As New StockEntry()
-        n.MdiParent = Me
-        n.Show()
-    End Sub
-
-    ' from MainFormOLD.5.vb: Minus
-    Private Sub Minus_Adjustment_Click(sender As Object, e As EventArgs) Handles Minus_Adjustment.Click
-        Dim n As New Minus()
-        n.MdiParent = Me
-        n.Show()
-    End Sub
-
-    ' from MainFormOLD.5.vb: UPDStocklist
-    Private Sub Updated_PDT_Stock_Report_Click(sender As Object, e As EventArgs) Handles Updated_PDT_Stock_Report.Click
-        Dim n As New UPDStocklist()
         n.MdiParent = Me
         n.Show()
     End Sub
