@@ -10,7 +10,7 @@
 ' GetPENDINGRENTAL) and the job issue (JOBISSUE through ClassBillingFn.UpdateJOBISSUE: fsUpdateJOBISSUE, the work of
 ' UPD_JOBISSUE) with its print (fvRptJOBISSUE); job billing (JOBBILL through ClassBillingFn.UpdateJOBBill and
 ' RPT_JOBBILL: fsUpdateJOBBill, the work of UPD_JOBILLING, and fvRptJOBbill, the work of RPT_JOBBILL; its pending
-' job's issue lines through ClassReordFn: fvGetPENDINGDCDETAILFORBILLING); Delivery Entry (DispatchUpdater:
+' job's issue lines come through ClassReordFn from fvGetPENDINGDCDETAILFORBILLING in Service.Sales.vb); Delivery Entry (DispatchUpdater:
 ' fvGetDispDet, UpdateDispdet, getDispData, on the sales bill's sh_dmcod, sh_dmid, sh_dispdt); job outward's stock grid and
 ' print (fvGetStockforProduction, fvRptJOBOUTWARD); rental prints and documents (fvGetRPT_RENTISSUE, RPT_RENTBILL,
 ' fvGetRentDocuTrn, fbAddRentDocuTrn); Location Issue and Return (Locissue, LocReturn through ClassLocissueFn:
@@ -535,12 +535,6 @@ Partial Public Class DBService
     End Function
 
     ' ---- job billing ----
-
-    ''' <summary>The lines of delivery (job issue) Id for billing: SD_* with the product's PM_NM and PM_BARCODE.</summary>
-    Public Function fvGetPENDINGDCDETAILFORBILLING(ByVal sC As String, ByVal Id As Double) As DataSet
-        Return GetDataSet(sC, "select SD_PC, PM_BARCODE, PM_NM, SD_QTY, SD_BUN, SD_UN, SD_AMT, SD_LCOST, SD_STID, SD_PMID from dcsaldet left join promas on sd_pmid = pm_id " &
-            "where sd_shid = @id order by sd_slno, sd_id", "id", CLng(Id))
-    End Function
 
     ''' <summary>
     ''' Bills the jobs of the TRD_* lines of Orddet (TRD_JOBID: the job, TRD_SHID: its issue) as

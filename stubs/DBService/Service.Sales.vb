@@ -88,7 +88,7 @@ Partial Public Class DBService
             Dim Counter As String = If(Dc, "br_dcno", If(Tfr, "br_tfrno", "br_billno"))
             Dim Tc As String = If(Dc, "51", If(Tfr, "52", "50"))
             Dim Brcod As String = B.Text("Brcod")
-            Dim Bdt As Date = Date.ParseExact(DT, "yyyy-MM-dd", CultureInfo.InvariantCulture)
+            Dim Bdt As Date = SalesDay(DT)
             Dim Odis As Double = B.Num("Odis")
             Dim Ftyp As Integer = B.Int("Ftyp")
             Dim Lines As List(Of XmlData) = SalesRows(Orddet)
@@ -112,6 +112,14 @@ Partial Public Class DBService
                         "cash", B.Num("CashPaid"), "bal", B.Num("Balancetopay"), "cramt", B.Num("Cramt"), "sramt", B.Num("Sramt"), "srno", B.Text("Srno"), "ratetyp", B.Int("RateType"),
                         "ordno", B.Text("Orderno"), "orddt", SalesDate(B.Text("Orderdate")), "ohid", CLng(B.Num("Ohid")), "s1", B.Text("Ship1"), "s2", B.Text("Ship2"), "s3", B.Text("Ship3"),
                         "s4", B.Text("Ship4"), "rem", B.Text("Remark")))
+                    ' A bill belongs to the counter its user has open (CounterOpen), and keeps the offers given on it.
+                    If Btyp = 0 Then Run(Cn, "update salhead set sh_couid = (select max(ct_id) from counters where ct_usr = @usr and ct_closed = 0) where sh_id = @id", "usr", Usr, "id", Salid)
+                    For Each O As XmlData In SalesRows(Offerdet)
+                        If Btyp <> 0 OrElse O.Num("om_id") = 0 Then Continue For
+                        Run(Cn, "insert into saloffer (so_shid, so_omid, so_name, so_des, so_pmcod, so_oepmcod, so_typ, so_qty, so_amt) values (@shid, @omid, @nm, @des, @pc, @oe, @typ, @qty, @amt)",
+                            "shid", Salid, "omid", CLng(O.Num("om_id")), "nm", O.Text("om_name"), "des", O.Text("Description"), "pc", O.Text("om_pmcod"), "oe", O.Text("oe_pmcod"),
+                            "typ", O.Int("om_typ"), "qty", O.Num("Qty"), "amt", O.Num("Amount"))
+                    Next
                     Dim Sl As Integer = 0
                     ' The sales value of each line goes to its product's sales account.
                     Dim Post As New Dictionary(Of String, Double)(StringComparer.OrdinalIgnoreCase)
@@ -277,6 +285,13 @@ Partial Public Class DBService
         Return Rows
     End Function
 
+    ''' <summary>The day a document is saved on: DT (yyyy-MM-dd), or today where the screen leaves its date unset (0001-01-01).</summary>
+    Private Shared Function SalesDay(ByVal DT As String) As Date
+        Dim D As Date = Date.ParseExact(DT, "yyyy-MM-dd", CultureInfo.InvariantCulture)
+        If D.Year < 1900 Then D = Date.Today
+        Return D
+    End Function
+
     Private Shared Function SalesDate(ByVal S As String) As Object
         Dim D As Date
         If Date.TryParse(S, CultureInfo.InvariantCulture, DateTimeStyles.None, D) Then Return D
@@ -393,6 +408,350 @@ Partial Public Class DBService
         Return GetDataSet(sConnStr, "select h.sh_no, h.sh_dt, h.sh_brcod, h.sh_cucod as sh_tobrcod, h.sh_amt, " &
             "d.sd_slno, d.sd_pc, d.sd_pn, d.sd_qty / coalesce(nullif(d.sd_bun, 0), 1) as sd_qty, d.sd_srt, d.sd_amt " &
             "from tfrhead h join tfrdet d on d.sd_shid = h.sh_id where h.sh_no = @no and h.sh_brcod = @br order by d.sd_slno", "no", Trim(Billno), "br", Trim(Brcod))
+    End Function
+
+    ''' <summary>
+    ''' The offers that hold today for the lines of a bill (s: its grid as DataTable.WriteXml, rows of
+    ''' TRD_PC, TRD_QTY, TRD_SRT): each offer of the year's inventory catalog (offermas, offerlink) with
+    ''' the product of the bill it is linked to by code, brand, group or sub group (oe_pmcod), that
+    ''' product's quantity on the bill (oe_qty) and its rate (oe_srt).
+    ''' </summary>
+    Public Function fvGetBilloffers(ByVal sCons As String, ByVal s As String, ByVal BrCod As String) As DataSet
+        Dim Pc As New List(Of String), Qty As New List(Of Double), Srt As New List(Of Double)
+        Dim Cc As New List(Of String), Ig As New List(Of String), Sg As New List(Of String)
+        Dim Inv As Object
+        Using Cn As NpgsqlConnection = Connect(sCons)
+            For Each L As XmlData In SalesRows(s)
+                Dim P As DataTable = Fill(Cn, "select pm_cod, coalesce(pm_cc, '') as pm_cc, coalesce(pm_ig, '') as pm_ig, coalesce(pm_sg, '') as pm_sg from promas where pm_cod = @pc", "",
+                    New Object() {"pc", L.Text("TRD_PC")}).Tables(0)
+                If P.Rows.Count = 0 Then Continue For
+                Dim I As Integer = Pc.FindIndex(Function(X) String.Equals(X, CStr(P.Rows(0)("pm_cod")), StringComparison.OrdinalIgnoreCase))
+                If I >= 0 Then Qty(I) += L.Num("TRD_QTY") : Continue For
+                Pc.Add(CStr(P.Rows(0)("pm_cod"))) : Qty.Add(L.Num("TRD_QTY")) : Srt.Add(L.Num("TRD_SRT"))
+                Cc.Add(CStr(P.Rows(0)("pm_cc"))) : Ig.Add(CStr(P.Rows(0)("pm_ig"))) : Sg.Add(CStr(P.Rows(0)("pm_sg")))
+            Next
+        End Using
+        Using Cn As NpgsqlConnection = Connect("Initial Catalog=ALLANIAMAS")
+            Inv = Scalar(Cn, "select i_data from yearmas where yr_database = @ac and coalesce(i_data, '') <> '' limit 1", "ac", CatalogOf(sCons))
+        End Using
+        Return GetDataSet("Initial Catalog=" & CStr(If(Inv, "ALLANIAINV")),
+            "select o.om_id, o.om_name, o.om_pmcod, o.om_amt, o.om_qty, o.om_dis, o.om_typ, l.oe_pmcod, l.oe_qty, l.oe_srt from offermas o " &
+            "join offerlink k on k.ol_omid = o.om_id join unnest(@pc::text[], @qty::float8[], @srt::float8[], @cc::text[], @ig::text[], @sg::text[]) " &
+            "as l(oe_pmcod, oe_qty, oe_srt, pm_cc, pm_ig, pm_sg) on upper(k.ol_code) = upper(case o.om_ptyp when 1 then l.pm_cc when 2 then l.pm_ig when 3 then l.pm_sg else l.oe_pmcod end) " &
+            "where o.om_ptyp <> 4 and (o.om_dtf is null or o.om_dtf <= current_date) and (o.om_dtt is null or o.om_dtt >= current_date) order by o.om_id, l.oe_pmcod",
+            "pc", Pc.ToArray(), "qty", Qty.ToArray(), "srt", Srt.ToArray(), "cc", Cc.ToArray(), "ig", Ig.ToArray(), "sg", Sg.ToArray())
+    End Function
+
+    ''' <summary>The offers given on a saved bill (the TOFFER part of its print).</summary>
+    Public Function fvRptbillOFFER(ByVal sConnStr As String, ByVal Billno As String, ByVal BRCOD As String) As DataSet
+        Return GetDataSet(sConnStr, "select o.so_des as ""Description"", o.so_qty as ""Qty"", o.so_amt as ""Amount"", o.so_omid as om_id, o.so_name as om_name, o.so_pmcod as om_pmcod, " &
+            "o.so_oepmcod as oe_pmcod, o.so_typ as om_typ from saloffer o join salhead h on h.sh_id = o.so_shid where h.sh_no = @no and h.sh_brcod = @br order by o.so_id",
+            "no", Trim(Billno), "br", Trim(BRCOD))
+    End Function
+
+    ''' <summary>A saved bill's payments (the SODOX part of its print).</summary>
+    Public Function fvRptbill_PayPOS(ByVal sConnStr As String, ByVal Billno As String, ByVal Brcod As String, ByVal Typ As Integer) As DataSet
+        Return GetDataSet(sConnStr, "select c.cr_cod, m.ac_nm, c.cr_amt, c.cr_qty, c.cr_rate, c.cr_cardno from credit c join salhead h on h.sh_id = c.cr_shid " &
+            "left join acmas m on m.ac_cod = c.cr_cod where h.sh_no = @no and h.sh_brcod = @br order by c.cr_id", "no", Trim(Billno), "br", Trim(Brcod))
+    End Function
+
+    ''' <summary>
+    ''' Writes one line of a quotation or sales return (L: a TRD_ row of the screen's grid) into Det
+    ''' under head Shid, valued as a bill line is; Value gets its value after discount with its tax.
+    ''' The answer is the line's stock row (TRD_STID, else the product's first row in the branch).
+    ''' </summary>
+    Private Function SalesLine(ByVal Cn As NpgsqlConnection, ByVal Det As String, ByVal Shid As Long, ByVal Brcod As String, ByVal Brid As Long, ByVal Tc As String,
+            ByVal No As String, ByVal Dt As Date, ByVal Sl As Integer, ByVal L As XmlData, ByVal Odis As Double, ByVal Ftyp As Integer, ByVal Incl As Integer,
+            ByVal Decpos As Integer, ByRef Value As Double, ByRef Qty As Double, ByRef Acc As String) As Long
+        Dim P As DataRow = Fill(Cn, "select pm_id, pm_cod, pm_nm, coalesce(pm_un, 1) as pm_un, pm_uom, pm_crt, pm_wrt, pm_srt, pm_hsn, coalesce(nullif(pm_sraccod, ''), pm_saaccod, '') as pm_sraccod " &
+            "from promas where pm_cod = @pc", "", New Object() {"pc", L.Text("TRD_PC")}).Tables(0).Rows(0)
+        Dim Pmun As Double = If(CDbl(P("pm_un")) = 0, 1, CDbl(P("pm_un")))
+        Dim Bun As Double = If(L.Num("TRD_BUN") = 0, 1, L.Num("TRD_BUN"))
+        Qty = L.Num("TRD_QTY") * Bun
+        Dim Frq As Double = L.Num("TRD_FRQ") * Bun
+        Dim Tax As Double = L.Num("TRD_TAX")
+        Dim Srate As Double = L.Num("TRD_SRT") / Bun * Pmun
+        If Incl = 1 Then Srate = Math.Round(Srate / (100 + Tax) * 100, 2)
+        Dim Totval As Double = Math.Round(Srate * Qty / Pmun, Decpos)
+        Dim Idis As Double = Math.Round(Totval * (L.Num("TRD_DIS") + Odis) / 100, Decpos)
+        Dim Itax As Double = If(Ftyp = 2, 0, Math.Round((Totval - Idis) * Tax / 100, Decpos))
+        Dim Cess As Double = If(Ftyp = 2, 0, Math.Round((Totval - Idis) * L.Num("TRD_CESS") / 100, Decpos))
+        Dim Stid As Long = CLng(L.Num("TRD_STID"))
+        If Stid = 0 Then Stid = CLng(If(Scalar(Cn, "select st_id from stomas where st_cod = @pc and st_brcod = @br order by st_id limit 1", "pc", P("pm_cod"), "br", Brcod), 0L))
+        Run(Cn, "insert into " & Det & " (sd_shid, sd_brcod, sd_brid, sd_tc, sd_no, sd_dt, sd_slno, sd_pc, sd_pmid, sd_pn, sd_des, sd_stid, sd_qty, sd_frq, sd_un, sd_bun, sd_uom, " &
+            "sd_srt, sd_mrp, sd_crt, sd_wrt, sd_retrate, sd_lcost, sd_amt, sd_disper, sd_disamt, sd_odis, sd_stper, sd_taxamt, sd_sgstamt, sd_cgstamt, sd_igstamt, sd_cess, sd_cess2, sd_cessamt, sd_hsn) " &
+            "values (@shid, @br, @brid, @tc, @no, @dt, @sl, @pc, @pmid, @pn, @des, @stid, @qty, @frq, @un, @bun, @uom, @srt, @mrp, @crt, @wrt, @ret, @lcost, @amt, @disper, @disamt, @odis, " &
+            "@stper, @tax, @sgst, @cgst, @igst, @cess, @cess2, @cessamt, @hsn)",
+            "shid", Shid, "br", Brcod, "brid", Brid, "tc", Tc, "no", No, "dt", Dt, "sl", Sl, "pc", P("pm_cod"), "pmid", CLng(P("pm_id")),
+            "pn", If(L.Text("PM_NM") = "", P("pm_nm"), L.Text("PM_NM")), "des", L.Text("TRD_DES"), "stid", Stid, "qty", Qty, "frq", Frq, "un", Pmun, "bun", Bun,
+            "uom", If(L.Text("TRD_UOM") = "", P("pm_uom"), L.Text("TRD_UOM")), "srt", Srate, "mrp", L.Num("TRD_MRP"), "crt", P("pm_crt"), "wrt", P("pm_wrt"), "ret", P("pm_srt"),
+            "lcost", L.Num("TRD_NRT"), "amt", Totval, "disper", L.Num("TRD_DIS"), "disamt", Idis, "odis", Odis, "stper", Tax, "tax", Itax,
+            "sgst", If(Ftyp = 0, Itax / 2, 0.0), "cgst", If(Ftyp = 0, Itax / 2, 0.0), "igst", If(Ftyp = 0, 0.0, Itax), "cess", L.Num("TRD_CESS"), "cess2", L.Num("TRD_CESS2"),
+            "cessamt", Cess, "hsn", P("pm_hsn"))
+        Qty += Frq
+        Value = Totval - Idis + Itax + Cess
+        Acc = CStr(P("pm_sraccod"))
+        Return Stid
+    End Function
+
+    ''' <summary>
+    ''' Saves a quotation of QUOTE (Ts: a serialised ClassBilling; Orddet: its lines, rows of TRD_*
+    ''' with the head's TRH_NOTES, TRH_CURCOD, TRH_CURRATE, TRH_CURNAME, TRH_EXPORT, TRH_DECPOS): a new
+    ''' one numbered by the branch's br_quot, or, when Billno names one still open, that one again
+    ''' with its new lines. The answer is the quotation number, or a text starting with Error.
+    ''' </summary>
+    Public Function fsUpdateQUOTE(ByRef Ts As String, ByVal sCons As String, ByVal DT As String, ByVal Usr As String, ByVal Decpos As Integer, ByVal Incl As Integer, ByVal Orddet As String, ByVal AddlessDet As String, ByVal wusr As String, ByVal wpwd As String) As String
+        Try
+            Dim B As New XmlData(Ts)
+            Dim Brcod As String = B.Text("Brcod")
+            Dim Lines As List(Of XmlData) = SalesRows(Orddet).FindAll(Function(X) X.Text("TRD_PC") <> "")
+            If Lines.Count = 0 Then Return "Error No items"
+            Dim H As XmlData = Lines(0)
+            Using Cn As NpgsqlConnection = Connect(sCons)
+                Using Tr As NpgsqlTransaction = Cn.BeginTransaction()
+                    Dim Br As DataRow = Fill(Cn, "select br_id, coalesce(br_prefix, '') as br_prefix, coalesce(br_quot, 0) as br_quot from brmas where br_cod = @br for update", "",
+                        New Object() {"br", Brcod}).Tables(0).Rows(0)
+                    Dim Brid As Long = CLng(Br("br_id"))
+                    Dim Billno As String = B.Text("Billno")
+                    Dim Qdt As Date = SalesDay(DT)
+                    Dim Shid As Long
+                    If Billno <> "" Then
+                        Dim Old As Object = Scalar(Cn, "select sh_id from quothead where sh_no = @no and sh_brcod = @br and coalesce(sh_approvalflg, 0) = 0", "no", Billno, "br", Brcod)
+                        If Old Is Nothing Then Return "Error Quotation " & Billno & " not found or closed"
+                        Shid = CLng(Old)
+                        Run(Cn, "delete from quotdet where sd_shid = @id", "id", Shid)
+                    Else
+                        Dim Seq As Double = CDbl(Br("br_quot")) + 1
+                        Billno = Trim(CStr(Br("br_prefix"))) & Seq.ToString(CultureInfo.InvariantCulture)
+                        Run(Cn, "update brmas set br_quot = @seq where br_id = @id", "seq", Seq, "id", Brid)
+                        Shid = CLng(Scalar(Cn, "insert into quothead (sh_no, sh_brcod, sh_brid, sh_dt, sh_tc, sh_typ) values (@no, @br, @brid, @dt, '53', 0) returning sh_id",
+                            "no", Billno, "br", Brcod, "brid", Brid, "dt", Qdt))
+                    End If
+                    Run(Cn, "update quothead set sh_cucod = @cucod, sh_cuid = @cuid, sh_name = @name, sh_rc = @rc, sh_usr = @usr, sh_amt = @amt, sh_disamt = @disamt, sh_disper = @disper, " &
+                        "sh_tax = @tax, sh_cess = @cess, sh_cess2 = @cess2, sh_add = @add, sh_ratetyp = @ratetyp, sh_ordno = @ordno, sh_orddt = @orddt, sh_ohid = @ohid, sh_ship1 = @s1, " &
+                        "sh_ship2 = @s2, sh_ship3 = @s3, sh_rem = @rem, sh_nar = @nar, sh_notes = @notes, sh_export = @export, sh_curcod = @curcod, sh_currate = @currate, " &
+                        "sh_curname = @curname, sh_decpos = @decpos where sh_id = @id",
+                        "cucod", B.Text("Crcode"), "cuid", CLng(B.Num("Cuid")), "name", B.Text("Cuname"), "rc", B.Text("Rc"), "usr", Usr, "amt", B.Num("Tot"),
+                        "disamt", B.Num("Tdisamt"), "disper", B.Num("Odis"), "tax", B.Num("Taxamt"), "cess", B.Num("Cess"), "cess2", B.Num("Cess2"), "add", B.Num("Addless"),
+                        "ratetyp", B.Int("RateType"), "ordno", B.Text("Orderno"), "orddt", SalesDate(B.Text("Orderdate")), "ohid", CLng(B.Num("Ohid")), "s1", B.Text("Ship1"),
+                        "s2", B.Text("Ship2"), "s3", B.Text("Ship3"), "rem", B.Text("Remark"), "nar", B.Text("Nar"), "notes", H.Text("TRH_NOTES"), "export", H.Int("TRH_EXPORT"),
+                        "curcod", H.Text("TRH_CURCOD"), "currate", H.Num("TRH_CURRATE"), "curname", H.Text("TRH_CURNAME"), "decpos", H.Int("TRH_DECPOS"), "id", Shid)
+                    Dim Sl As Integer = 0
+                    For Each L As XmlData In Lines
+                        Sl += 1
+                        Dim V As Double, Q As Double, Acc As String = ""
+                        SalesLine(Cn, "quotdet", Shid, Brcod, Brid, "53", Billno, Qdt, Sl, L, B.Num("Odis"), If(H.Int("TRH_EXPORT") = 1, 2, B.Int("Ftyp")), Incl, Decpos, V, Q, Acc)
+                        Run(Cn, "update quotdet set sd_rem2 = @r2, sd_rem3 = @r3 where sd_shid = @id and sd_slno = @sl", "r2", L.Text("TRD_REM2"), "r3", L.Text("TRD_REM3"), "id", Shid, "sl", Sl)
+                    Next
+                    Tr.Commit()
+                    Return Billno
+                End Using
+            End Using
+        Catch ex As Exception
+            Console.Error.WriteLine("fsUpdateQUOTE: " & ex.Message)
+            Return "Error " & ex.Message
+        End Try
+    End Function
+
+    ''' <summary>A quotation's head on each of its lines, for QUOTE's Edit and Revise.</summary>
+    Public Function fvGetQUOTFOREDIT(ByVal Scon As String, ByVal Billno As String, ByVal BRCOD As String, ByVal wusr As String, ByVal Wpwd As String) As DataSet
+        Return GetDataSet(Scon, "select h.*, d.* from quothead h join quotdet d on d.sd_shid = h.sh_id where h.sh_no = @no and h.sh_brcod = @br order by d.sd_slno",
+            "no", Trim(Billno), "br", Trim(BRCOD))
+    End Function
+
+    ''' <summary>
+    ''' Saves a sales return of CreditNote (Ts: a serialised ClassBilling; Orddet: its lines, rows of
+    ''' TRD_* with TRD_SHID/TRD_SDID the bill line returned), numbered by the branch's br_sretno: the
+    ''' stock comes back into its stomas rows and the return is posted as a sales return voucher '07'
+    ''' (the products' return accounts debited, the party credited). The answer is the return's
+    ''' number, or a text starting with Error.
+    ''' </summary>
+    Public Function fsUpdateSalesreturn(ByRef Ts As String, ByVal sCons As String, ByVal DT As String, ByVal Refdt As String, ByVal Usr As String, ByVal Decpos As Integer, ByVal acpro As String, ByVal acebasepro As String, ByVal Orddet As String, ByVal wusr As String, ByVal wpwd As String) As String
+        Try
+            Dim B As New XmlData(Ts)
+            Dim Brcod As String = B.Text("Brcod")
+            Dim Lines As List(Of XmlData) = SalesRows(Orddet).FindAll(Function(X) X.Text("TRD_PC") <> "")
+            If Lines.Count = 0 Then Return "Error No items"
+            Dim Rdt As Date = SalesDay(DT)
+            Using Cn As NpgsqlConnection = Connect(sCons)
+                Using Tr As NpgsqlTransaction = Cn.BeginTransaction()
+                    Dim Br As DataRow = Fill(Cn, "select br_id, coalesce(br_prefix, '') as br_prefix, coalesce(br_sretno, 0) as br_sretno from brmas where br_cod = @br for update", "",
+                        New Object() {"br", Brcod}).Tables(0).Rows(0)
+                    Dim Brid As Long = CLng(Br("br_id"))
+                    Dim Seq As Double = CDbl(Br("br_sretno")) + 1
+                    Dim Srno As String = Trim(CStr(Br("br_prefix"))) & Seq.ToString(CultureInfo.InvariantCulture)
+                    Run(Cn, "update brmas set br_sretno = @seq where br_id = @id", "seq", Seq, "id", Brid)
+                    Dim Shid As Long = CLng(Scalar(Cn, "insert into srethead (sh_no, sh_brcod, sh_brid, sh_dt, sh_tc, sh_typ, sh_cucod, sh_cuid, sh_name, sh_rc, sh_usr, sh_amt, sh_disamt, " &
+                        "sh_tax, sh_cess, sh_cess2, sh_coi, sh_offerdis, sh_ordno, sh_refdt, sh_rem) values (@no, @br, @brid, @dt, '54', @typ, @cucod, @cuid, @name, @rc, @usr, @amt, @disamt, " &
+                        "@tax, @cess, @cess2, @coi, @offerdis, @ordno, @refdt, @rem) returning sh_id",
+                        "no", Srno, "br", Brcod, "brid", Brid, "dt", Rdt, "typ", B.Int("Billtype"), "cucod", B.Text("Crcode"), "cuid", CLng(B.Num("Cuid")), "name", B.Text("Cuname"),
+                        "rc", B.Text("Rc"), "usr", Usr, "amt", B.Num("Tot"), "disamt", B.Num("Tdisamt"), "tax", B.Num("Taxamt"), "cess", B.Num("Cess"), "cess2", B.Num("Cess2"),
+                        "coi", B.Num("Coiamt"), "offerdis", B.Num("Offerdis"), "ordno", B.Text("Orderno"), "refdt", SalesDate(Refdt), "rem", B.Text("Remark")))
+                    Dim Post As New Dictionary(Of String, Double)(StringComparer.OrdinalIgnoreCase)
+                    Dim Sl As Integer = 0
+                    For Each L As XmlData In Lines
+                        Sl += 1
+                        Dim V As Double, Q As Double, Acc As String = ""
+                        Dim Stid As Long = SalesLine(Cn, "sretdet", Shid, Brcod, Brid, "54", Srno, Rdt, Sl, L, 0, B.Int("Ftyp"), 0, Decpos, V, Q, Acc)
+                        Run(Cn, "update sretdet set sd_salshid = @sh, sd_salsdid = @sd where sd_shid = @id and sd_slno = @sl",
+                            "sh", CLng(L.Num("TRD_SHID")), "sd", CLng(L.Num("TRD_SDID")), "id", Shid, "sl", Sl)
+                        If Stid <> 0 Then Run(Cn, "update stomas set st_qty = coalesce(st_qty, 0) + @q where st_id = @id", "q", Q, "id", Stid)
+                        If Not Post.ContainsKey(Acc) Then Post(Acc) = 0
+                        Post(Acc) += V
+                    Next
+                    Dim Vn As Double = CDbl(Scalar(Cn, "select coalesce(max(le_vn), 0) + 1 from ledger where le_vtyp = '07'"))
+                    Dim Party As String = B.Text("Crcode")
+                    Dim Sn As Integer = 0, Tot As Double = 0
+                    For Each Kv As KeyValuePair(Of String, Double) In Post
+                        Sn += 1
+                        AddLedger(Cn, "07", Vn, Sn, Rdt, Kv.Key, SalesAcid(Cn, Kv.Key), "1", Kv.Value, Srno, B.Text("Remark"), Rdt, Nothing, "", Nothing, "", "", Nothing, Brcod, Brid, B.Text("Rc"), Party, SalesAcid(Cn, Party))
+                        Tot += Kv.Value
+                    Next
+                    Sn += 1
+                    AddLedger(Cn, "07", Vn, Sn, Rdt, Party, SalesAcid(Cn, Party), "2", Tot, Srno, B.Text("Remark"), Rdt, Nothing, "", Nothing, "", "", Nothing, Brcod, Brid, B.Text("Rc"), "", Nothing)
+                    Tr.Commit()
+                    Return Srno
+                End Using
+            End Using
+        Catch ex As Exception
+            Console.Error.WriteLine("fsUpdateSalesreturn: " & ex.Message)
+            Return "Error " & ex.Message
+        End Try
+    End Function
+
+    ''' <summary>A sales bill's lines with its head and what of each is left to return (CreditNote's recall of a bill).</summary>
+    Public Function fvGetrecallBillFORSRT(ByVal sc As String, ByVal sBillno As String, ByVal sBrcod As String) As DataSet
+        Return GetDataSet(sc, "select h.sh_id, h.SH_CUCOD, h.SH_DISPER, h.SH_DT, h.SH_FLG, h.SH_RATETYP, d.sd_id, d.SD_PC, d.SD_PN, d.SD_TC, d.SD_QTY - coalesce((select sum(r.sd_qty) " &
+            "from sretdet r where r.sd_salsdid = d.sd_id), 0) as SD_QTY, d.SD_FRQ, d.SD_BUN, d.SD_UN, d.SD_UOM, d.SD_SRT, d.SD_MRP, d.SD_AMT, d.SD_DISPER, d.SD_DISAMT, d.SD_STPER, " &
+            "d.SD_TAXAMT, d.SD_CESS, d.SD_CESS2, d.SD_CESSAMT, d.SD_LCOST, d.SD_STID, 0 as SD_promodisper, p.PM_BARCODE, h.sh_amt as p_billamt, '' as p_lmcod, 0 as p_lmid, " &
+            "0 as p_pointamt from salhead h join saldet d on d.sd_shid = h.sh_id left join promas p on p.pm_id = d.sd_pmid " &
+            "where h.sh_no = @no and h.sh_brcod = @br and coalesce(h.sh_flg, '') <> 'C' order by d.sd_slno", "no", Trim(sBillno), "br", Trim(sBrcod))
+    End Function
+
+    ''' <summary>A saved sales return's lines with its head, for its print (CreditNote's View_Bill).</summary>
+    Public Function fvRptSalesreturn(ByVal sConnStr As String, ByVal Billno As String, ByVal Brcod As String, ByVal Typ As Integer, ByVal WUSR As String, ByVal WPWD As String) As DataSet
+        Return GetDataSet(sConnStr, "select h.sh_no, h.sh_dt, h.sh_cucod, h.sh_name, h.sh_rc, h.sh_ordno, h.sh_amt, h.sh_disamt, h.sh_tax, " &
+            "d.sd_slno, d.sd_pc, d.sd_pn, d.sd_qty / coalesce(nullif(d.sd_bun, 0), 1) as sd_qty, d.sd_srt, d.sd_amt, d.sd_disamt, d.sd_stper, d.sd_taxamt " &
+            "from srethead h join sretdet d on d.sd_shid = h.sh_id where h.sh_no = @no and h.sh_brcod = @br order by d.sd_slno", "no", Trim(Billno), "br", Trim(Brcod))
+    End Function
+
+    ''' <summary>A saved quotation's lines with its head, for its print (QUOTE's View_Bill).</summary>
+    Public Function fvRptQUOTE(ByVal sConnStr As String, ByVal Billno As String, ByVal Brcod As String, ByVal Typ As Integer, ByVal wusr As String, ByVal wpwd As String) As DataSet
+        Return GetDataSet(sConnStr, "select h.sh_no, h.sh_dt, h.sh_cucod, h.sh_name, h.sh_rc, h.sh_notes, h.sh_amt, h.sh_disamt, h.sh_tax, " &
+            "d.sd_slno, d.sd_pc, d.sd_pn, d.sd_qty / coalesce(nullif(d.sd_bun, 0), 1) as sd_qty, d.sd_srt, d.sd_amt, d.sd_disamt, d.sd_stper, d.sd_taxamt, d.sd_rem2, d.sd_rem3 " &
+            "from quothead h join quotdet d on d.sd_shid = h.sh_id where h.sh_no = @no and h.sh_brcod = @br order by d.sd_slno", "no", Trim(Billno), "br", Trim(Brcod))
+    End Function
+
+    ''' <summary>
+    ''' The head of branch transfer sBillno of branch sBrcod that is not cancelled (sh_id, sh_dt,
+    ''' sh_crcode the branch it went to, sh_cunm, sh_tot, sh_taxamt, sh_netamt), for Transfer Cancel.
+    ''' </summary>
+    Public Function fvGetTFRBillHead(ByVal sCons As String, ByVal sBillno As String, ByVal sType As String, ByVal sBrcod As String, ByVal wusr As String, ByVal wpwd As String) As DataSet
+        Return GetDataSet(sCons, "select sh_id, sh_no, sh_dt, sh_cucod as sh_crcode, sh_name as sh_cunm, sh_amt as sh_tot, sh_tax as sh_taxamt, " &
+            "coalesce(sh_amt, 0) - coalesce(sh_disamt, 0) + coalesce(sh_tax, 0) + coalesce(sh_cess, 0) + coalesce(sh_coi, 0) as sh_netamt " &
+            "from tfrhead where sh_no = @no and sh_brcod = @br and coalesce(sh_flg, '') <> 'C'", "no", Trim(sBillno), "br", Trim(sBrcod))
+    End Function
+
+    ''' <summary>
+    ''' Cancels branch transfer sBillno (id DSalid) of branch sBrcod: it is flagged 'C', and its stock
+    ''' goes back to its stomas rows and out of the branch it was sent to. The answer is the message
+    ''' the screen shows.
+    ''' </summary>
+    Public Function fsCancelTFRBill(ByVal sCons As String, ByVal sBillno As String, ByVal sTyp As String, ByVal sBrcod As String, ByVal SUser As String, ByVal DSalid As Double, ByVal sBdt As String, ByVal acbase As String, ByVal wusr As String, ByVal wpwd As String) As String
+        Try
+            Using Cn As NpgsqlConnection = Connect(sCons)
+                Using Tr As NpgsqlTransaction = Cn.BeginTransaction()
+                    Dim Id As Long = CLng(DSalid)
+                    Dim Tobr As Object = Scalar(Cn, "update tfrhead set sh_flg = 'C', sh_rem = trim(coalesce(sh_rem, '') || ' Cancelled by ' || @usr) " &
+                        "where sh_id = @id and sh_no = @no and sh_brcod = @br and coalesce(sh_flg, '') <> 'C' returning sh_cucod", "usr", SUser, "id", Id, "no", Trim(sBillno), "br", Trim(sBrcod))
+                    If Tobr Is Nothing Then Return "Transfer not found"
+                    Run(Cn, "update stomas set st_qty = coalesce(st_qty, 0) + d.q from (select sd_stid, sum(coalesce(sd_qty, 0) + coalesce(sd_frq, 0)) as q from tfrdet " &
+                        "where sd_shid = @id group by sd_stid) d where stomas.st_id = d.sd_stid", "id", Id)
+                    Run(Cn, "update stomas set st_qty = coalesce(st_qty, 0) - d.q from (select sd_pc, sum(coalesce(sd_qty, 0) + coalesce(sd_frq, 0)) as q from tfrdet " &
+                        "where sd_shid = @id group by sd_pc) d where stomas.st_id = (select min(s.st_id) from stomas s where s.st_cod = d.sd_pc and s.st_brcod = @to)", "id", Id, "to", Tobr)
+                    Tr.Commit()
+                End Using
+            End Using
+            Return "Transfer Cancelled"
+        Catch ex As Exception
+            Console.Error.WriteLine("fsCancelTFRBill: " & ex.Message)
+            Return ex.Message
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' Redeems Amt points of loyalty member lmcod (its code or mobile; given back as its code) in
+    ''' branch Brcod on Dt (Redeem Point): a redeem numbered in the year, and the points taken off
+    ''' (points, p_trn -1). The answer is the redeem number, or a text starting with Error when the
+    ''' member is unknown or has fewer points.
+    ''' </summary>
+    Public Function fsUpdateRedeem(ByRef lmcod As String, ByVal Amt As Double, ByVal Brcod As String, ByVal Dt As String, ByVal Rmcod As String, ByVal Sc As String) As String
+        Try
+            Using Cn As NpgsqlConnection = Connect(Sc)
+                Using Tr As NpgsqlTransaction = Cn.BeginTransaction()
+                    Dim Cod As Object = Scalar(Cn, "select lm_cod from loyaltymas where (lm_cod = @c or lm_mobile = @c) and coalesce(lm_inactive, 0) = 0 order by (lm_cod = @c) desc limit 1", "c", Trim(lmcod))
+                    If Cod Is Nothing Then Return "Error Member not found"
+                    lmcod = CStr(Cod)
+                    Dim Bal As Double = CDbl(Scalar(Cn, "select coalesce(sum(p_pointamt * p_trn), 0) from points where p_lmcod = @c", "c", lmcod))
+                    If Amt <= 0 OrElse Amt > Bal Then Return "Error Points more than balance " & Bal.ToString(CultureInfo.InvariantCulture)
+                    Run(Cn, "lock table redeem in exclusive mode")
+                    Dim No As String = CStr(Scalar(Cn, "select (coalesce(max(rd_no::numeric), 0) + 1)::text from redeem where rd_no ~ '^[0-9]+$'"))
+                    Dim Rdt As Date = Date.ParseExact(Dt, "yyyy-MM-dd", CultureInfo.InvariantCulture)
+                    Run(Cn, "insert into redeem (rd_no, rd_dt, rd_lmcod, rd_amt, rd_brcod, rd_rmcod) values (@no, @dt, @c, @amt, @br, @rm)",
+                        "no", No, "dt", Rdt, "c", lmcod, "amt", Amt, "br", Trim(Brcod), "rm", Trim(Rmcod))
+                    Run(Cn, "insert into points (p_lmcod, p_dt, p_billno, p_brcod, p_pointamt, p_trn) values (@c, @dt, @no, @br, @amt, -1)",
+                        "c", lmcod, "dt", Rdt, "no", No, "br", Trim(Brcod), "amt", Amt)
+                    Tr.Commit()
+                    Return No
+                End Using
+            End Using
+        Catch ex As Exception
+            Console.Error.WriteLine("fsUpdateRedeem: " & ex.Message)
+            Return "Error " & ex.Message
+        End Try
+    End Function
+
+    ''' <summary>A redeem of branch Brcod (rd_amt the amount a bill may set against it).</summary>
+    Public Function fvRptredeem(ByVal sC As String, ByVal Billno As String, ByVal Brcod As String) As DataSet
+        Return GetDataSet(sC, "select r.rd_no, r.rd_dt, r.rd_lmcod, m.lm_nm, r.rd_amt, r.rd_rmcod from redeem r left join loyaltymas m on m.lm_cod = r.rd_lmcod " &
+            "where r.rd_no = @no and r.rd_brcod = @br", "no", Trim(Billno), "br", Trim(Brcod))
+    End Function
+
+    ''' <summary>
+    ''' E-Invoice Copy: the sales bills of branch Brcod ("" every branch) dated dtf to dtt (yyyy-MM-dd)
+    ''' that have an e-invoice reference (einvoice), with their IRN, acknowledgement and QR code.
+    ''' </summary>
+    Public Function GetQRCODINVOICEFROPRINT(ByVal sCons As String, ByVal Opt As String, ByVal dtf As String, ByVal dtt As String, ByVal Brcod As String) As DataSet
+        Return EinvoicedDocs(sCons, "salhead", dtf, dtt, Brcod)
+    End Function
+
+    ''' <summary>E-Creditnote Copy: the sales returns of the branch and period that have an e-invoice reference, as GetQRCODINVOICEFROPRINT.</summary>
+    Public Function GetQRCODCRNOTEFROPRINT(ByVal sCons As String, ByVal Opt As String, ByVal dtf As String, ByVal dtt As String, ByVal Brcod As String) As DataSet
+        Return EinvoicedDocs(sCons, "srethead", dtf, dtt, Brcod)
+    End Function
+
+    Private Function EinvoicedDocs(ByVal sCons As String, ByVal Hd As String, ByVal dtf As String, ByVal dtt As String, ByVal Brcod As String) As DataSet
+        Return GetDataSet(sCons, "select h.sh_no, h.sh_dt, h.sh_cucod, h.sh_name, " &
+            "coalesce(h.sh_amt, 0) - coalesce(h.sh_disamt, 0) + coalesce(h.sh_tax, 0) + coalesce(h.sh_cess, 0) + coalesce(h.sh_coi, 0) as sh_netamt, " &
+            "e.ei_irn, e.ei_ackno, e.ei_ackdt, e.ei_qrcode from " & Hd & " h join einvoice e on e.ei_billno = h.sh_no and e.ei_billdt::date = h.sh_dt::date " &
+            "where h.sh_dt::date between @f and @t and (@br = '' or h.sh_brcod = @br) and coalesce(e.ei_irn, '') <> '' and coalesce(h.sh_flg, '') <> 'C' order by h.sh_dt, h.sh_no",
+            "f", Date.ParseExact(Trim(dtf), "yyyy-MM-dd", CultureInfo.InvariantCulture), "t", Date.ParseExact(Trim(dtt), "yyyy-MM-dd", CultureInfo.InvariantCulture), "br", Trim(Brcod))
+    End Function
+
+    ''' <summary>The delivery notes of branch Brcod to customer Cuscod not invoiced yet, for DCtoInv's pending list.</summary>
+    Public Function fvGetPENDINGDCFORBILLING(ByVal sC As String, ByVal Brcod As String, ByVal Cuscod As String) As DataSet
+        Return GetDataSet(sC, "select SH_NO, SH_DT, SH_ID, sh_ordno as LPO, coalesce(sh_orddt, sh_dt) as LPODATE, sh_rem as REMARK, sh_disper as DISCOUNT, SH_RC, " &
+            "sh_mobile as SH_MOB, SH_SHIP1, SH_SHIP2, SH_SHIP3, '' as SH_WORKORDERNO, '' as SH_NOTES, '' as SH_CURCOD, '' as SH_CURNAME, 0 as SH_CURRATE, 0 as SH_EXPORT, " &
+            "0 as SH_DECPOS from dcsalhead where sh_brcod = @br and sh_cucod = @cu and coalesce(sh_conflg, 0) = 0 and coalesce(sh_flg, '') <> 'C' order by sh_dt, sh_id",
+            "br", Trim(Brcod), "cu", Trim(Cuscod))
+    End Function
+
+    ''' <summary>The lines of delivery note Id with their products, for DCtoInv (and JOBBILL, a job's issue) to bill.</summary>
+    Public Function fvGetPENDINGDCDETAILFORBILLING(ByVal sC As String, ByVal Id As Double) As DataSet
+        Return GetDataSet(sC, "select d.SD_ID, d.SD_PC, p.PM_NM, p.PM_BARCODE, d.SD_QTY, coalesce(nullif(d.sd_bun, 0), 1) as SD_BUN, d.SD_FRQ, d.SD_SRT, " &
+            "coalesce(nullif(d.sd_un, 0), 1) as SD_UN, d.SD_MRP, d.SD_DISPER, p.PM_TPS, d.SD_AMT, d.SD_STID, p.PM_INV, d.SD_DISAMT, d.SD_LCOST, d.SD_DES, p.PM_CESS, " &
+            "p.PM_CESS2, p.PM_ID, d.SD_PMID, d.SD_UOM, '' as SD_REM2, '' as SD_REM3 from dcsaldet d join promas p on p.pm_id = d.sd_pmid " &
+            "where d.sd_shid = @id and coalesce(d.sd_conflg, 0) = 0 order by d.sd_slno", "id", CLng(Id))
     End Function
 
     Private Shared Function SalesTxt(ByVal Row As XmlNode, ByVal Name As String) As String

@@ -549,5 +549,86 @@ Partial Public Class MainFormOLD
         M.Show()
     End Sub
 
+    ''' <summary>
+    ''' Billing, Branch_Transfer and DC all open the same Billing form and differ only in CmbBtyp
+    ''' index and caption.
+    ''' </summary>
+    Private Sub InventoryToolStripMenuItem_DropDownItemClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs) Handles InventoryMenu.DropDownItemClicked
+        If e.ClickedItem.Name = "Billing" Then
+            Dim M As New Billing
+            M.MdiParent = Me
+            ' The index must lie within CmbBtyp's items, else ArgumentOutOfRangeException. Setting
+            ' it raises SelectedIndexChanged before Show and Load. Index 0 keeps the caption set
+            ' in the designer.
+            M.CmbBtyp.SelectedIndex = 0
+            M.Show()
+        ElseIf e.ClickedItem.Name = "Sub_Category" Then
+            Dim M As New ProductSubCat
+            M.MdiParent = Me
+            M.Show()
+        ElseIf e.ClickedItem.Name = "Branch_Transfer" Then
+            Dim M As New Billing
+            M.MdiParent = Me
+            ' Index 1 is set before the caption. Any caption the combo's change event writes is
+            ' then replaced by "BRANCH TRANSFER".
+            M.CmbBtyp.SelectedIndex = 1
+            M.LblCaption.Text = "BRANCH TRANSFER"
+            M.Show()
+        ElseIf e.ClickedItem.Name = "DC" Then
+            Dim M As New Billing
+            M.MdiParent = Me
+            ' Same order as the branch transfer case, with index 2 and caption "DC".
+            M.CmbBtyp.SelectedIndex = 2
+            M.LblCaption.Text = "DC"
+            M.Show()
+        ElseIf e.ClickedItem.Name = "Branch_Request" Then
+            Dim M As New DownloadOrder
+            M.MdiParent = Me
+            M.Show()
+        ElseIf e.ClickedItem.Name = "Transfer_Bill_Copy" Then
+            Dim M As New Tfrcopy
+            M.MdiParent = Me
+            M.Show()
+        ElseIf e.ClickedItem.Name = "Transfer_Bill_Cancel" Then
+            Dim M As New Tfrcancel
+            M.MdiParent = Me
+            M.Show()
+        ElseIf e.ClickedItem.Name = "Transfer_Bill" Then
+            Dim M As New TFRBilling
+            M.MdiParent = Me
+            M.Show()
+        ElseIf e.ClickedItem.Name = "GRN_Entry" Then
+            Dim M As New Purchase
+            M.MdiParent = Me
+            M.Show()
+        ElseIf e.ClickedItem.Name = "Sales_Man_Details" Then
+            Dim M As New SalesManMaster
+            M.MdiParent = Me
+            M.Show()
+        ElseIf e.ClickedItem.Name = "Tax_Details" Then
+            Dim M As New PtaxMaster
+            M.MdiParent = Me
+            M.Show()
+        ElseIf e.ClickedItem.Name = "Sub_Groups" Then
+            Dim M As New ProductGroupSubMaster
+            M.MdiParent = Me
+            M.Show()
+        ElseIf e.ClickedItem.Name = "Product_Groups" Then
+            Dim M As New ProductGroupMaster
+            M.MdiParent = Me
+            M.Show()
+        ElseIf e.ClickedItem.Name = "Company_Master" Then
+            Dim M As New CompanyMaster
+            M.MdiParent = Me
+            M.Show()
+        ElseIf e.ClickedItem.Name = "Product_Master" Then
+            Dim M As New ProctMaster
+            M.MdiParent = Me
+            M.Show()
+        Else
+
+        End If
+    End Sub
+
 End Class
 End Namespace

@@ -1,0 +1,344 @@
+Imports allaNia
+
+''' <summary>The sales screens' jobs (issue 16): POS bills, offers, quotations, sales returns,
+''' delivery notes, transfers, their cancel and copy screens, the e-invoice copies and redeeming
+''' points. Codes start with S2 so no other test meets them.</summary>
+Public Class SalesJobTests
+    ''' <summary>Product code at rate with qty in stock at HO, sold to the sales account S2SALES.</summary>
+    Private Shared Sub Product(code As String, rate As Double, qty As Double)
+        T2.Account("S2SALES", "S2 SALES ACCOUNT", "SA")
+        Dim Srv As New DBService.DBService With {.Url = m_URL}
+        For Each s In {"insert into promas (pm_cod, pm_nm, pm_un, pm_srt, pm_mrp, pm_saaccod) select '" & code & "', 'ITEM " & code & "', 1, " & rate & ", " & rate & ", 'S2SALES' where not exists (select 1 from promas where pm_cod = '" & code & "')",
+                       "insert into stomas (st_cod, st_pmid, st_brcod, st_qty, st_nrt, st_srt, st_mrp) select '" & code & "', pm_id, 'HO', " & qty & ", " & rate / 2 & ", " & rate & ", " & rate & " from promas where pm_cod = '" & code & "' and not exists (select 1 from stomas where st_cod = '" & code & "')"}
+            Assert.True(Srv.fbUPDAquery(m_Constring, s, "", ""), s)
+        Next
+    End Sub
+
+    Private Shared Function Stock(code As String) As Double
+        Return CDbl(T2.Q("select sum(st_qty) from stomas where st_cod = '" & code & "' and st_brcod = 'HO'").Rows(0)(0))
+    End Function
+
+    ''' <summary>Closes the screens the test opened; a search a closing screen opens is closed too.</summary>
+    Private Shared Sub Close()
+        Ui.CloseModalForms = True
+        Try
+            CloseAll()
+        Finally
+            Ui.CloseModalForms = False
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub A_POS_bill_is_saved_with_its_counter()
+        Ui.Run(Sub()
+                   Dim m = T2.Admin()
+                   Product("S2POS", 20, 40)
+                   Dim c As New CounterOpen()
+                   c.Show()
+                   c.TxtOpb.Text = "100"
+                   c.BtnOpen.PerformClick()
+                   Ui.Until(Function() c.IsDisposed)
+                   Dim counter = m_couid
+                   Dim before = Stock("S2POS")
+                   Dim p = Screens.OpenFrom(Of POSNEW)(m.POSBillingToolStripMenuItem)
+                   p.TxtRc.Text = "R01"
+                   p.TxtPc.Text = "S2POS"
+                   T2.Call_(p, "TxtPc_Validating", p, New System.ComponentModel.CancelEventArgs())
+                   Application.DoEvents()
+                   Assert.Equal(20.0, Val(p.Lblnet.Text))
+                   T2.Call_(p, "BtnPayCash_Click", p, EventArgs.Empty)
+                   p.TxtCashPaid.Text = "20"
+                   Ui.CloseModalForms = True
+                   Try
+                       T2.Call_(p, "BtnCashOk_Click", p, EventArgs.Empty)
+                   Finally
+                       Ui.CloseModalForms = False
+                   End Try
+                   Assert.Equal(before - 1, Stock("S2POS"))
+                   Dim bill = T2.Q("select sh_amt, sh_couid from salhead h join saldet d on d.sd_shid = h.sh_id where d.sd_pc = 'S2POS' order by h.sh_id desc").Rows(0)
+                   Assert.Equal(20.0, CDbl(bill("sh_amt")))
+                   Assert.Equal(CDbl(counter), CDbl(bill("sh_couid")))
+                   Close()
+               End Sub)
+    End Sub
+    ''' <summary>Answers the next InputBox with text (a timer finds it once it is shown).</summary>
+    Private Shared Sub Answer(text As String)
+        Dim t As New System.Windows.Forms.Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms
+                                   If f.Modal AndAlso f.Controls.OfType(Of TextBox)().Any() Then
+                                       t.Stop()
+                                       f.Controls.OfType(Of TextBox)().First().Text = text
+                                       f.Controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = "OK").PerformClick()
+                                       Exit For
+                                   End If
+                               Next
+                           End Sub
+        t.Start()
+    End Sub
+
+    <Fact>
+    Public Sub A_quotation_is_saved_and_loaded_again()
+        Ui.Run(Sub()
+                   Dim m = T2.Admin()
+                   Product("S2QT", 15, 10)
+                   Dim q = Screens.OpenFrom(Of QUOTE)(m.QuotationToolStripMenuItem)
+                   q.TxtRc.Text = "R01"
+                   Screens.Validate(q, "TxtRc_Validating")
+                   q.TxtCrCode.Text = "C001"
+                   Screens.Validate(q, "TxtCrCode_Validating")
+                   T2.Cell(q.KtFlex1, 1, 1, "S2QT")
+                   T2.Cell(q.KtFlex1, 1, 3, "4")
+                   T2.Call_(q, "Calc_Total")
+                   Assert.Equal(60.0, Val(q.LblNet.Text))
+                   Ui.CloseModalForms = True
+                   Try
+                       q.BtnPrint.PerformClick()
+                   Finally
+                       Ui.CloseModalForms = False
+                   End Try
+                   Dim no = Screens.Scalar("select sh_no from quothead h join quotdet d on d.sd_shid = h.sh_id where d.sd_pc = 'S2QT' order by h.sh_id desc")
+                   Assert.NotNull(no)
+                   Assert.Equal("60", Screens.Scalar("select sh_amt from quothead where sh_no = '" & no & "' and sh_brcod = 'HO'"))
+                   Answer(no)
+                   q.BtnEdit.PerformClick()
+                   Assert.Equal("S2QT", q.KtFlex1.TextMatrix(1, 1))
+                   Assert.Equal(4.0, Val(q.KtFlex1.TextMatrix(1, 3)))
+                   Assert.Equal("C001", q.TxtCrCode.Text)
+                   Close()
+               End Sub)
+    End Sub
+
+    ''' <summary>A sales bill of qty of product code at rate to C001, saved through the program's ClassBillingFn as Billing saves it; its number.</summary>
+    Private Shared Function Bill(code As String, qty As Double, rate As Double) As String
+        Dim b As New ClassBilling With {.Billtype = 0, .Brcod = "HO", .Crcode = "C001", .Rc = "R01", .Tot = qty * rate, .Netamt = qty * rate, .BillDate = m_Date,
+                                        .Orddet = "<NewDataSet><Table><TRD_PC>" & code & "</TRD_PC><TRD_QTY>" & qty & "</TRD_QTY><TRD_BUN>1</TRD_BUN><TRD_SRT>" & rate & "</TRD_SRT></Table></NewDataSet>",
+                                        .Paydet = "<NewDataSet><Table><PAY_COD>C001</PAY_COD><PAY_RATE>" & qty * rate & "</PAY_RATE><PAY_QTY>1</PAY_QTY><PAY_AMT>" & qty * rate & "</PAY_AMT></Table></NewDataSet>",
+                                        .Offerdet = "", .AddLessDet = ""}
+        Dim msg As String = ""
+        Call New ClassBillingFn().UpdateOFFERBill(b, msg)
+        Assert.True(b.Billno <> "", msg)
+        Return b.Billno
+    End Function
+
+    <Fact>
+    Public Sub A_sales_return_of_a_bill_is_saved_and_brings_the_stock_back()
+        Ui.Run(Sub()
+                   Dim m = T2.Admin()
+                   Product("S2RT", 10, 20)
+                   Dim no = Bill("S2RT", 3, 10)
+                   Dim before = Stock("S2RT")
+                   Dim c = Screens.OpenFrom(Of CreditNote)(m.SalesReturnToolStripMenuItem)
+                   c.TxtCrCode.Text = "C001"
+                   Screens.Validate(c, "TxtCrCode_Validating")
+                   c.txtorderno.Text = no
+                   c.BtnSrt.PerformClick()
+                   Assert.Equal("S2RT", c.KtFlex1.TextMatrix(1, 1))
+                   c.KtFlex1.TextMatrix(1, 3) = "1"
+                   c.TxtRc.Text = "R01"
+                   T2.Call_(c, "Calc_Total")
+                   Assert.Equal(10.0, Val(c.LblNet.Text))
+                   Ui.CloseModalForms = True
+                   Try
+                       c.BtnPrint.PerformClick()
+                   Finally
+                       Ui.CloseModalForms = False
+                   End Try
+                   Assert.Equal(before + 1, Stock("S2RT"))
+                   Assert.Equal("10", Screens.Scalar("select h.sh_amt from srethead h join sretdet d on d.sd_shid = h.sh_id where d.sd_pc = 'S2RT' order by h.sh_id desc"))
+                   Close()
+               End Sub)
+    End Sub
+
+    ''' <summary>A branch transfer of qty of product code at rate from HO to the tests' branch S2B, saved as Billing's transfer mode saves it; its number.</summary>
+    Private Shared Function Transfer(code As String, qty As Double, rate As Double) As String
+        Dim Srv As New DBService.DBService With {.Url = m_URL}
+        Assert.True(Srv.fbUPDAquery(m_Constring, "insert into brmas (br_cod, br_nm, br_prefix) select 'S2B', 'S2 BRANCH', 'S2' where not exists (select 1 from brmas where br_cod = 'S2B')", "", ""))
+        Dim b As New ClassBilling With {.Billtype = 1, .Brcod = "HO", .Crcode = "S2B", .Cuname = "S2 BRANCH", .Rc = "R01", .Tot = qty * rate, .Netamt = qty * rate, .BillDate = m_Date,
+                                        .Orddet = "<NewDataSet><Table><TRD_PC>" & code & "</TRD_PC><TRD_QTY>" & qty & "</TRD_QTY><TRD_BUN>1</TRD_BUN><TRD_SRT>" & rate & "</TRD_SRT></Table></NewDataSet>",
+                                        .Paydet = "", .Offerdet = "", .AddLessDet = ""}
+        Dim msg As String = ""
+        Call New ClassBillingFn().UpdateOFFERBill(b, msg)
+        Assert.True(b.Billno <> "", msg)
+        Return b.Billno
+    End Function
+
+    <Fact>
+    Public Sub A_transfer_is_cancelled_and_its_stock_comes_back()
+        Ui.Run(Sub()
+                   Dim m = T2.Admin()
+                   Product("S2TC", 8, 30)
+                   Dim before = Stock("S2TC")
+                   Dim no = Transfer("S2TC", 5, 8)
+                   Assert.Equal(before - 5, Stock("S2TC"))
+                   Dim f = Screens.OpenFrom(Of Tfrcancel)(m.TransferCancelToolStripMenuItem)
+                   f.TxtBillno.Text = no
+                   Assert.False(Screens.Validate(f, "TxtBillno_Validating"))
+                   Assert.Equal("S2B S2 BRANCH", f.LblParty.Text)
+                   Ui.AnswerYes = True
+                   Try
+                       f.BtnCancelOk.PerformClick()
+                   Finally
+                       Ui.AnswerYes = False
+                   End Try
+                   Assert.Equal("Transfer Cancelled", Ui.LastMessage())
+                   Assert.Equal(before, Stock("S2TC"))
+                   Assert.Equal("0", Screens.Scalar("select sum(st_qty) from stomas where st_cod = 'S2TC' and st_brcod = 'S2B'"))
+                   Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub A_transfer_copy_is_shown_and_an_unknown_number_is_refused()
+        Ui.Run(Sub()
+                   Dim m = T2.Admin()
+                   Product("S2TP", 9, 30)
+                   Dim no = Transfer("S2TP", 2, 9)
+                   Dim f = Screens.OpenFrom(Of Tfrcopy)(m.TransferCopyToolStripMenuItem)
+                   f.TxtBillno.Text = "S2NONE"
+                   Assert.True(Screens.Validate(f, "TxtBillno_Validating"))
+                   Assert.Equal("Transfer not found", Ui.LastMessage())
+                   f.TxtBillno.Text = no
+                   Assert.False(Screens.Validate(f, "TxtBillno_Validating"))
+                   Assert.Equal(18.0, Val(f.LblAmt.Text))
+                   f.BtnPrint.PerformClick()
+                   Ui.Until(Function() Ui.Open(Of Rpt_Viewer)() IsNot Nothing)
+                   Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub A_member_redeems_points()
+        Ui.Run(Sub()
+                   Dim m = T2.Admin()
+                   Dim Srv As New DBService.DBService With {.Url = m_URL}
+                   For Each s In {"insert into loyaltymas (lm_cod, lm_nm, lm_mobile, lm_inactive) select 'S2L1', 'S2 MEMBER', '9000000216', 0 where not exists (select 1 from loyaltymas where lm_cod = 'S2L1')",
+                                  "insert into points (p_lmcod, p_dt, p_billno, p_brcod, p_pointamt, p_trn) values ('S2L1', now(), 'S2EARN', 'HO', 100, 1)"}
+                       Assert.True(Srv.fbUPDAquery(m_Constring, s, "", ""), s)
+                   Next
+                   Dim before = CDbl(Screens.Scalar("select sum(p_pointamt * p_trn) from points where p_lmcod = 'S2L1'"))
+                   Dim f = Screens.OpenFrom(Of Redeem)(m.RedeemPointToolStripMenuItem)
+                   f.TxtMobile.Text = "9000000216"
+                   Assert.False(Screens.Validate(f, "TxtMobile_Validating"))
+                   Assert.Equal("S2 MEMBER", f.LblName.Text)
+                   Assert.Equal(before, Val(f.LblBalance.Text))
+                   f.TxtRc.Text = "R01"
+                   f.TxtAmt.Text = "40"
+                   f.BtnSave.PerformClick()
+                   Assert.Equal("Redeem No. " & f.LblRedeemNo.Text, Ui.LastMessage())
+                   Assert.Equal(before - 40, CDbl(Screens.Scalar("select sum(p_pointamt * p_trn) from points where p_lmcod = 'S2L1'")))
+                   Assert.Equal(40.0, New ClassBillingFn().GET_REDEEMEDFORADJUST(f.LblRedeemNo.Text, "HO", 1))
+                   Close()
+               End Sub)
+    End Sub
+
+    ''' <summary>Lists the documents of today on the copy screen f (EINV or ECRN) and returns the grid's rows.</summary>
+    Private Shared Function Listed(f As Form) As DataTable
+        Screens.Handler(f, "BtnShow_Click", f, EventArgs.Empty)
+        Return CType(CType(f.Controls("DgvBills"), DataGridView).DataSource, DataTable)
+    End Function
+
+    <Fact>
+    Public Sub An_e_invoice_copy_lists_and_shows_an_e_invoiced_bill()
+        Ui.Run(Sub()
+                   Dim m = T2.Admin()
+                   Product("S2EI", 12, 20)
+                   Dim no = Bill("S2EI", 2, 12)
+                   Dim Srv As New DBService.DBService With {.Url = m_URL}
+                   Srv.UPDATEEINVOICEKSA(no, Format(m_Date, "yyyy-MM-dd"), "S2IRN" & no, "QR", "S2ACK" & no, m_Date, "", 0, "", "", m_Constring)
+                   Dim f = Screens.OpenFrom(Of EINV)(m.EinvCopy)
+                   Dim t = Listed(f)
+                   Dim row = t.Select("sh_no = '" & no & "'").Single()
+                   Assert.Equal("S2IRN" & no, CStr(row("ei_irn")))
+                   f.DgvBills.CurrentCell = f.DgvBills.Rows(t.Rows.IndexOf(row)).Cells(0)
+                   f.BtnPrint.PerformClick()
+                   Ui.Until(Function() Ui.Open(Of Rpt_Viewer)() IsNot Nothing)
+                   Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub An_e_creditnote_copy_lists_an_e_invoiced_sales_return()
+        Ui.Run(Sub()
+                   Dim m = T2.Admin()
+                   Product("S2EC", 7, 20)
+                   Dim r As New ClassBilling With {.Billtype = 2, .Brcod = "HO", .Crcode = "C001", .Rc = "R01", .Tot = 7, .Netamt = 7, .BillDate = m_Date, .Refdt = Format(m_Date, "yyyy-MM-dd"),
+                                                   .Orddet = "<NewDataSet><Table><TRD_PC>S2EC</TRD_PC><TRD_QTY>1</TRD_QTY><TRD_BUN>1</TRD_BUN><TRD_SRT>7</TRD_SRT></Table></NewDataSet>"}
+                   Dim msg As String = ""
+                   Call New ClassBillingFn().UpdateSalesreturn(r, msg)
+                   Assert.True(r.Billno <> "", msg)
+                   Dim Srv As New DBService.DBService With {.Url = m_URL}
+                   Srv.UPDATEEINVOICEKSA(r.Billno, Format(m_Date, "yyyy-MM-dd"), "S2CRN" & r.Billno, "QR", "S2ACK", m_Date, "", 0, "", "", m_Constring)
+                   Dim f = Screens.OpenFrom(Of ECRN)(m.Ecrncopy)
+                   Assert.Equal("S2CRN" & r.Billno, CStr(Listed(f).Select("ei_irn = 'S2CRN" & r.Billno & "'").Single()("ei_irn")))
+                   Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub A_delivery_note_is_invoiced_through_DC_to_invoice()
+        Ui.Run(Sub()
+                   Dim m = T2.Admin()
+                   Product("S2DI", 11, 20)
+                   Dim dc As New ClassBilling With {.Billtype = 2, .Brcod = "HO", .Crcode = "C001", .Rc = "R01", .Tot = 22, .Netamt = 22, .BillDate = m_Date,
+                                                    .Orddet = "<NewDataSet><Table><TRD_PC>S2DI</TRD_PC><TRD_QTY>2</TRD_QTY><TRD_BUN>1</TRD_BUN><TRD_SRT>11</TRD_SRT></Table></NewDataSet>",
+                                                    .Paydet = "", .Offerdet = "", .AddLessDet = ""}
+                   Dim msg As String = ""
+                   Call New ClassBillingFn().UpdateOFFERBill(dc, msg)
+                   Assert.True(dc.Billno <> "", msg)
+                   Dim f = Screens.OpenFrom(Of DCtoInv)(m.DCToInvoiceToolStripMenuItem)
+                   f.TxtCrCode.Text = "C001"
+                   Screens.Validate(f, "TxtCrCode_Validating")
+                   f.CmdCust.PerformClick()
+                   Dim pend = CType(f.DgvPend.DataSource, DataTable)
+                   ' Under Mono the grid shows a column added to its table after binding (Sel) only when bound again.
+                   f.DgvPend.DataSource = Nothing
+                   f.DgvPend.DataSource = pend
+                   pend.Select("DCNo = '" & dc.Billno & "'").Single()("Sel") = True
+                   f.DgvPend.CurrentCell = f.DgvPend.Rows(pend.Rows.IndexOf(pend.Select("DCNo = '" & dc.Billno & "'").Single())).Cells(0)
+                   f.BtnPexit.PerformClick()
+                   Assert.Equal("S2DI", f.KtFlex1.TextMatrix(1, 1))
+                   Assert.Equal(22.0, Val(f.LblNet.Text))
+                   f.TxtRc.Text = "R01"
+                   Ui.CloseModalForms = True
+                   Try
+                       f.BtnPrint.PerformClick()
+                   Finally
+                       Ui.CloseModalForms = False
+                   End Try
+                   Assert.Equal("1", Screens.Scalar("select sh_conflg from dcsalhead where sh_no = '" & dc.Billno & "' and sh_brcod = 'HO'"))
+                   Assert.Equal("22", Screens.Scalar("select h.sh_amt from salhead h join saldet d on d.sd_shid = h.sh_id where d.sd_pc = 'S2DI' order by h.sh_id desc"))
+                   Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub An_offer_on_a_product_is_applied_to_a_POS_bill()
+        Ui.Run(Sub()
+                   Dim m = T2.Admin()
+                   Product("S2OF", 50, 40)
+                   Dim Srv As New DBService.DBService With {.Url = m_URL}
+                   For Each s In {"insert into offermas (om_name, om_typ, om_ptyp, om_pmcod, om_qty, om_amt, om_dis, om_dtf, om_dtt) select 'S2 OFFER', 1, 0, '', 0, 0, 10, current_date - 1, current_date + 1 where not exists (select 1 from offermas where om_name = 'S2 OFFER')",
+                                  "insert into offerlink (ol_omid, ol_typ, ol_code, ol_name) select om_id, 0, 'S2OF', 'ITEM S2OF' from offermas where om_name = 'S2 OFFER' and not exists (select 1 from offerlink where ol_code = 'S2OF')"}
+                       Assert.True(Srv.fbUPDAquery(m_InvConstring, s, "", ""), s)
+                   Next
+                   Dim p = Screens.OpenFrom(Of POSNEW)(m.POSBillingToolStripMenuItem)
+                   p.TxtRc.Text = "R01"
+                   p.TxtPc.Text = "S2OF"
+                   Screens.Validate(p, "TxtPc_Validating")
+                   Screens.Handler(p, "BtnPayCash_Click", p, EventArgs.Empty)
+                   Assert.Equal(45.0, Val(p.Lblnet.Text))
+                   p.TxtCashPaid.Text = "45"
+                   Ui.CloseModalForms = True
+                   Try
+                       Screens.Handler(p, "BtnCashOk_Click", p, EventArgs.Empty)
+                   Finally
+                       Ui.CloseModalForms = False
+                   End Try
+                   Dim bill = T2.Q("select h.sh_id, d.sd_disper from salhead h join saldet d on d.sd_shid = h.sh_id where d.sd_pc = 'S2OF' order by h.sh_id desc").Rows(0)
+                   Assert.Equal(10.0, CDbl(bill("sd_disper")))
+                   Assert.Equal("S2 OFFER", Screens.Scalar("select so_name from saloffer where so_shid = " & bill("sh_id").ToString()))
+                   Close()
+               End Sub)
+    End Sub
+End Class
