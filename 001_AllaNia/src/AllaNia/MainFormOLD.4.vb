@@ -549,12 +549,6 @@ Partial Public Class MainFormOLD
         M.Show()
     End Sub
 
-    Private Sub BillWiseSalesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BillWiseSalesToolStripMenuItem.Click
-        Dim M As New SalRegDet
-        M.MdiParent = Me
-        M.Show()
-    End Sub
-
     ''' <summary>
     ''' Billing, Branch_Transfer and DC all open the same Billing form and differ only in CmbBtyp
     ''' index and caption.
@@ -680,6 +674,12 @@ Partial Public Class MainFormOLD
         Else
 
         End If
+    End Sub
+
+    Private Sub BillWiseSalesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BillWiseSalesToolStripMenuItem.Click
+        Dim M As New SalRegDet
+        M.MdiParent = Me
+        M.Show()
     End Sub
 
 End Class

@@ -433,6 +433,12 @@ Partial Public Class MainFormOLD
         n.Show()
     End Sub
 
+    Private Sub Location_Issue_Click(sender As Object, e As EventArgs) Handles Location_Issue.Click
+        Dim newiss As New Locissue
+        newiss.MdiParent = Me
+        newiss.Show()
+    End Sub
+
     Private Sub Quotation_Register_Click(sender As Object, e As EventArgs) Handles Quotation_Register.Click
         Dim Newquotationreg As New QTNRegNew
         Newquotationreg.MdiParent = Me

@@ -5,12 +5,5 @@ Namespace allaNia
 Partial Public Class MainFormOLD
     Inherits System.Windows.Forms.Form
 
-    ' from MainFormOLD.5.vb: Locissue
-    Private Sub Location_Issue_Click(sender As Object, e As EventArgs) Handles Location_Issue.Click
-        Dim newiss As New Locissue
-        newiss.MdiParent = Me
-        newiss.Show()
-    End Sub
-
 End Class
 End Namespace

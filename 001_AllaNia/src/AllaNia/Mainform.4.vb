@@ -1024,6 +1024,25 @@ Partial Public Class Mainform
         form.Show()
     End Sub
 
+    Private Sub LocationIssueToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LocationIssueToolStripMenuItem.Click
+        ' The location issue menu opens Locissue.
+        Dim form As New Locissue
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    Private Sub TransferCopyToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TransferCopyToolStripMenuItem.Click
+        Dim form As New Tfrcopy
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    Private Sub TransferCancelToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TransferCancelToolStripMenuItem.Click
+        Dim form As New Tfrcancel
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
     Private Sub BillwiseSalesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BillwiseSalesToolStripMenuItem.Click
         ' Bill-wise sales opens SalRegDet.
         Dim form As New SalRegDet
@@ -1086,18 +1105,6 @@ Partial Public Class Mainform
     ''' </summary>
     Private Sub TfrRegDet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TfrRegDet.Click
         Dim form As New TfrRegDet
-        form.MdiParent = Me
-        form.Show()
-    End Sub
-
-    Private Sub TransferCopyToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TransferCopyToolStripMenuItem.Click
-        Dim form As New Tfrcopy
-        form.MdiParent = Me
-        form.Show()
-    End Sub
-
-    Private Sub TransferCancelToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TransferCancelToolStripMenuItem.Click
-        Dim form As New Tfrcancel
         form.MdiParent = Me
         form.Show()
     End Sub

@@ -732,13 +732,6 @@ Partial Public Class Mainform
         frm1.Show()
     End Sub
 
-    Private Sub QtnDetReg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles QtnDetReg.Click
-        Dim q As New QuotDetReg
-
-        q.MdiParent = Me
-        q.Show()
-    End Sub
-
     Private Sub EinvCopy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EinvCopy.Click
         Dim frm1 As New EINV
         frm1.MdiParent = Me
@@ -755,6 +748,13 @@ Partial Public Class Mainform
         Dim C As New Redeem
         C.MdiParent = Me
         C.Show()
+    End Sub
+
+    Private Sub QtnDetReg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles QtnDetReg.Click
+        Dim q As New QuotDetReg
+
+        q.MdiParent = Me
+        q.Show()
     End Sub
 
 End Class

@@ -24,14 +24,6 @@ Partial Public Class Mainform
         billsale.Show()
     End Sub
 
-    ' from Mainform.4.vb: Locissue
-    Private Sub LocationIssueToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LocationIssueToolStripMenuItem.Click
-        ' The location issue menu opens Locissue.
-        Dim form As New Locissue
-        form.MdiParent = Me
-        form.Show()
-    End Sub
-
     ' from Mainform.5.vb: SalesOrderRegister
     Private Sub salesordrpt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles salesordrpt.Click
         Dim s As New SalesOrderRegister
