@@ -52,18 +52,30 @@ Public Class SalesRegisterTests
         Return r.Rows(0)
     End Function
 
-    ''' <summary>Head table Hd's document No on the working date to C001 with a line of 2 RG PEN at 10
-    ''' (a quotation with approval Flg), written into the tables QUOTE and CreditNote save into.</summary>
-    Private Shared Function Doc(hd As String, det As String, no As String, Optional flg As Integer = -1) As Long
+    ''' <summary>Sales return No on the working date to C001 with a line of 2 RG PEN at 10, written into
+    ''' the tables CreditNote saves into.</summary>
+    Private Shared Function Doc(hd As String, det As String, no As String) As Long
         Dim Srv As New DBService.DBService With {.Url = m_URL}
         Dim dt = Format(m_Date, "yyyy-MM-dd")
         If Q("select 1 from " & hd & " where sh_no = '" & no & "'").Rows.Count = 0 Then
-            For Each s In {"insert into " & hd & " (sh_no, sh_dt, sh_brcod, sh_cucod, sh_name, sh_rc, sh_amt, sh_disamt, sh_tax, sh_cess, sh_coi" & If(flg >= 0, ", sh_approvalflg", "") & ") values ('" & no & "', '" & dt & "', 'HO', 'C001', 'RG PARTY', 'R01', 20, 0, 0, 0, 0" & If(flg >= 0, ", " & flg, "") & ")",
+            For Each s In {"insert into " & hd & " (sh_no, sh_dt, sh_brcod, sh_cucod, sh_name, sh_rc, sh_amt, sh_disamt, sh_tax, sh_cess, sh_coi) values ('" & no & "', '" & dt & "', 'HO', 'C001', 'RG PARTY', 'R01', 20, 0, 0, 0, 0)",
                            "insert into " & det & " (sd_shid, sd_dt, sd_slno, sd_pc, sd_pn, sd_qty, sd_frq, sd_un, sd_bun, sd_srt, sd_amt, sd_disamt) select sh_id, sh_dt, 1, 'RGP1', 'RG PEN', 2, 0, 1, 1, 10, 20, 0 from " & hd & " where sh_no = '" & no & "'"}
                 Assert.True(Srv.fbUPDAquery(m_Constring, s, "", ""), s)
             Next
         End If
         Return CLng(Q("select sh_id from " & hd & " where sh_no = '" & no & "'").Rows(0)(0))
+    End Function
+
+    ''' <summary>A quotation of 2 RG PEN at 10 to C001 saved through the program's ClassBillingFn as
+    ''' QUOTE saves it; its id and number.</summary>
+    Private Shared Function Quote() As DataRow
+        Seed()
+        Dim b As New ClassBilling With {.Brcod = "HO", .Crcode = "C001", .Cuname = "RG PARTY", .Rc = "R01", .Tot = 20, .Netamt = 20, .BillDate = m_Date,
+                                        .Orddet = "<NewDataSet><Table><TRD_PC>RGP1</TRD_PC><TRD_QTY>2</TRD_QTY><TRD_BUN>1</TRD_BUN><TRD_SRT>10</TRD_SRT></Table></NewDataSet>", .AddLessDet = ""}
+        Dim msg As String = ""
+        Call New ClassBillingFn().UpdateQUOTE(b, msg)
+        Assert.True(b.Billno <> "", msg)
+        Return Q("select sh_id, sh_no from quothead where sh_no = '" & b.Billno & "' and sh_brcod = 'HO'").Rows(0)
     End Function
 
     ''' <summary>The rows a register's grid is bound to, one "|"-joined string per row.</summary>
@@ -201,7 +213,7 @@ Public Class SalesRegisterTests
     Public Sub Quotation_register_shows_the_quotations_of_a_customer()
         Ui.Run(Sub()
                    Dim m = Admin()
-                   Dim id = Doc("quothead", "quotdet", "RGQ1", 0)
+                   Dim id = CLng(Quote()("sh_id"))
                    Dim f = OpenFrom(Of QTNRegNew)(m.QuotationRegisterToolStripMenuItem)
                    f.TxtCode.Text = "C001"
                    ShowDay(f.DtpFr, f.DtPto, f.BtnOk)
@@ -222,10 +234,10 @@ Public Class SalesRegisterTests
     Public Sub Quotation_detailed_register_shows_the_lines_of_a_quotation()
         Ui.Run(Sub()
                    Dim m = Admin()
-                   Doc("quothead", "quotdet", "RGQ2", 0)
+                   Dim no = Trim(CStr(Quote()("sh_no")))
                    Dim f = OpenFrom(Of QuotDetReg)(m.ToolStripMenuquotdetreg)
                    ShowDay(f.DtpFr, f.DtPto, f.BtnOk)
-                   Assert.Contains(Shown(f), Function(x) x.StartsWith("RGQ2|") AndAlso x.Contains("|RGP1|RG PEN|2|"))
+                   Assert.Contains(Shown(f), Function(x) x.StartsWith(no & "|") AndAlso x.Contains("|RGP1|RG PEN|2|"))
                    f.Close()
                End Sub)
     End Sub
@@ -234,16 +246,19 @@ Public Class SalesRegisterTests
     Public Sub Quotation_status_shows_pending_and_closed_quotations_apart()
         Ui.Run(Sub()
                    Dim m = Admin()
-                   Doc("quothead", "quotdet", "RGQ3", 0)
-                   Doc("quothead", "quotdet", "RGQ4", 5)
+                   Dim open = Trim(CStr(Quote()("sh_no")))
+                   Dim closed = Trim(CStr(Quote()("sh_no")))
+                   ' The second is closed as a bill made from it closes it.
+                   Dim Srv As New DBService.DBService With {.Url = m_URL}
+                   Assert.True(Srv.fbUPDAquery(m_Constring, "update quothead set sh_approvalflg = 5, sh_billno = 'RGB1' where sh_no = '" & closed & "' and sh_brcod = 'HO'", "", ""))
                    Dim f = OpenFrom(Of QuoteStatus)(m.QuotationStatusToolStripMenuItem)
                    ShowDay(f.DtpFr, f.DtPto, f.BtnOk)
-                   Assert.Contains(Shown(f), Function(x) x.StartsWith("RGQ3|") AndAlso x.Contains("|Pending|"))
-                   Assert.DoesNotContain(Shown(f), Function(x) x.StartsWith("RGQ4|"))
+                   Assert.Contains(Shown(f), Function(x) x.StartsWith(open & "|") AndAlso x.Contains("|Pending|"))
+                   Assert.DoesNotContain(Shown(f), Function(x) x.StartsWith(closed & "|"))
                    f.CmbOpt.SelectedIndex = 1
                    f.BtnOk.PerformClick()
-                   Assert.Contains(Shown(f), Function(x) x.StartsWith("RGQ4|") AndAlso x.Contains("|Closed|"))
-                   Assert.DoesNotContain(Shown(f), Function(x) x.StartsWith("RGQ3|"))
+                   Assert.Contains(Shown(f), Function(x) x.StartsWith(closed & "|") AndAlso x.Contains("|Closed|RGB1"))
+                   Assert.DoesNotContain(Shown(f), Function(x) x.StartsWith(open & "|"))
                    f.Close()
                End Sub)
     End Sub
