@@ -1,8 +1,8 @@
 Imports allaNia
 
 ''' <summary>The sales registers (Inventory > Reports > Sales Reports) over bills that Billing saves on
-''' the working date (the product RGP1 sold, sent on a delivery note or transferred), and over sales
-''' returns and quotations of that date.</summary>
+''' the working date (the product RGP1 sold, sent on a delivery note or transferred), and over the
+''' sales returns and quotations that CreditNote and QUOTE's save make of it.</summary>
 Public Class SalesRegisterTests
     ''' <summary>A pen RGP1 at 10 with stock at HO, sold to the sales account SALES.</summary>
     Private Shared Sub Seed()
@@ -52,18 +52,29 @@ Public Class SalesRegisterTests
         Return r.Rows(0)
     End Function
 
-    ''' <summary>Sales return No on the working date to C001 with a line of 2 RG PEN at 10, written into
-    ''' the tables CreditNote saves into.</summary>
-    Private Shared Function Doc(hd As String, det As String, no As String) As Long
-        Dim Srv As New DBService.DBService With {.Url = m_URL}
-        Dim dt = Format(m_Date, "yyyy-MM-dd")
-        If Q("select 1 from " & hd & " where sh_no = '" & no & "'").Rows.Count = 0 Then
-            For Each s In {"insert into " & hd & " (sh_no, sh_dt, sh_brcod, sh_cucod, sh_name, sh_rc, sh_amt, sh_disamt, sh_tax, sh_cess, sh_coi) values ('" & no & "', '" & dt & "', 'HO', 'C001', 'RG PARTY', 'R01', 20, 0, 0, 0, 0)",
-                           "insert into " & det & " (sd_shid, sd_dt, sd_slno, sd_pc, sd_pn, sd_qty, sd_frq, sd_un, sd_bun, sd_srt, sd_amt, sd_disamt) select sh_id, sh_dt, 1, 'RGP1', 'RG PEN', 2, 0, 1, 1, 10, 20, 0 from " & hd & " where sh_no = '" & no & "'"}
-                Assert.True(Srv.fbUPDAquery(m_Constring, s, "", ""), s)
-            Next
-        End If
-        Return CLng(Q("select sh_id from " & hd & " where sh_no = '" & no & "'").Rows(0)(0))
+    ''' <summary>A sales return of one of the pens of a bill Billing saves, through CreditNote (its menu
+    ''' item) as the sales tests return one; the return's id and number.</summary>
+    Private Shared Function SalesReturn(m As Mainform) As DataRow
+        Dim no = Trim(CStr(Bill(m, 0, "C001", 2)("sh_no")))
+        Dim last = CLng(Q("select coalesce(max(sh_id), 0) from srethead").Rows(0)(0))
+        Dim c = OpenFrom(Of CreditNote)(m.SalesReturnToolStripMenuItem)
+        c.TxtCrCode.Text = "C001"
+        Validate(c, "TxtCrCode_Validating")
+        c.txtorderno.Text = no
+        c.BtnSrt.PerformClick()
+        c.KtFlex1.TextMatrix(1, 3) = "1"
+        c.TxtRc.Text = "R01"
+        Call_(c, "Calc_Total")
+        Ui.CloseModalForms = True
+        Try
+            c.BtnPrint.PerformClick()
+        Finally
+            Ui.CloseModalForms = False
+        End Try
+        c.Close()
+        Dim r = Q("select sh_id, sh_no from srethead where sh_id > " & last & " order by sh_id desc")
+        Assert.True(r.Rows.Count > 0, "CreditNote saved no return: " & Ui.LastMessage())
+        Return r.Rows(0)
     End Function
 
     ''' <summary>A quotation of 2 RG PEN at 10 to C001 saved through the program's ClassBillingFn as
@@ -185,14 +196,14 @@ Public Class SalesRegisterTests
     Public Sub Sales_return_register_shows_a_return_and_its_lines()
         Ui.Run(Sub()
                    Dim m = Admin()
-                   Dim id = Doc("srethead", "sretdet", "RGR1")
+                   Dim r = SalesReturn(m)
                    Dim f = OpenFrom(Of SalesRetRegisterNew)(m.SalesReturnRegisterToolStripMenuItem)
                    ShowDay(f.DtpFr, f.DtPto, f.BtnOk)
-                   Dim h = Enumerable.Range(0, f.GridView1.DataRowCount).First(Function(i) CLng(f.GridView1.GetRowCellValue(i, "Id")) = id)
-                   Assert.Equal("RGR1", Trim(CStr(f.GridView1.GetRowCellValue(h, "BillNo"))))
+                   Dim h = Enumerable.Range(0, f.GridView1.DataRowCount).First(Function(i) CLng(f.GridView1.GetRowCellValue(i, "Id")) = CLng(r("sh_id")))
+                   Assert.Equal(Trim(CStr(r("sh_no"))), Trim(CStr(f.GridView1.GetRowCellValue(h, "BillNo"))))
                    f.GridView1.FocusedRowHandle = h
                    Call_(f, "GridView1_KeyDown", f.GridView1, New KeyEventArgs(Keys.Enter))
-                   Assert.Equal("RGP1|RG PEN|2", String.Join("|", Shown(f).Single().Split("|"c).Take(3)))
+                   Assert.Equal("RGP1|RG PEN|1", String.Join("|", Shown(f).Single().Split("|"c).Take(3)))
                    f.Close()
                End Sub)
     End Sub
@@ -201,10 +212,10 @@ Public Class SalesRegisterTests
     Public Sub Sales_return_detailed_register_shows_the_lines_of_a_return()
         Ui.Run(Sub()
                    Dim m = Admin()
-                   Doc("srethead", "sretdet", "RGR2")
+                   Dim no = Trim(CStr(SalesReturn(m)("sh_no")))
                    Dim f = OpenFrom(Of SRetRegDet)(m.SalesReturnDetailedRegisterToolStripMenuItem)
                    ShowDay(f.DtpFr, f.DtPto, f.BtnOk)
-                   Assert.Contains(Shown(f), Function(x) x.StartsWith("RGR2|") AndAlso x.Contains("|RGP1|RG PEN|2|"))
+                   Assert.Contains(Shown(f), Function(x) x.StartsWith(no & "|") AndAlso x.Contains("|RGP1|RG PEN|1|"))
                    f.Close()
                End Sub)
     End Sub
