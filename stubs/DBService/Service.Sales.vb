@@ -1,5 +1,5 @@
 ' Stand-in for the DBService web service: the web methods of the sales screens (POSNEW's counters,
-' favourites and voided lines; CounterOpen, CounterClose; Billing's sales bills and delivery notes, their prints and the bill cancel).
+' favourites and voided lines; CounterOpen, CounterClose; Billing's sales bills and delivery notes, their prints and the bill cancel; DCReturn's delivery note returns).
 Imports System.Globalization
 Imports System.Xml
 Imports Npgsql
@@ -187,7 +187,7 @@ Partial Public Class DBService
                         If Btyp = 0 AndAlso L.Num("TRD_SHID") <> 0 Then
                             Run(Cn, "update dcsalhead set sh_conflg = 1 where sh_id = @id", "id", CLng(L.Num("TRD_SHID")))
                             Run(Cn, "update dcsaldet set sd_conflg = 1 where sd_shid = @id", "id", CLng(L.Num("TRD_SHID")))
-                            Run(Cn, "update stomas set st_dcqty = coalesce(st_dcqty, 0) - d.q from (select sd_stid, sum(coalesce(sd_qty, 0) + coalesce(sd_frq, 0)) as q from dcsaldet " &
+                            Run(Cn, "update stomas set st_dcqty = coalesce(st_dcqty, 0) - d.q from (select sd_stid, sum(coalesce(sd_qty, 0) + coalesce(sd_frq, 0) - coalesce(sd_retqty, 0)) as q from dcsaldet " &
                                 "where sd_shid = @id group by sd_stid) d where stomas.st_id = d.sd_stid", "id", CLng(L.Num("TRD_SHID")))
                         End If
                     Next
@@ -742,16 +742,73 @@ Partial Public Class DBService
     Public Function fvGetPENDINGDCFORBILLING(ByVal sC As String, ByVal Brcod As String, ByVal Cuscod As String) As DataSet
         Return GetDataSet(sC, "select SH_NO, SH_DT, SH_ID, sh_ordno as LPO, coalesce(sh_orddt, sh_dt) as LPODATE, sh_rem as REMARK, sh_disper as DISCOUNT, SH_RC, " &
             "sh_mobile as SH_MOB, SH_SHIP1, SH_SHIP2, SH_SHIP3, '' as SH_WORKORDERNO, '' as SH_NOTES, '' as SH_CURCOD, '' as SH_CURNAME, 0 as SH_CURRATE, 0 as SH_EXPORT, " &
-            "0 as SH_DECPOS from dcsalhead where sh_brcod = @br and sh_cucod = @cu and coalesce(sh_conflg, 0) = 0 and coalesce(sh_flg, '') <> 'C' order by sh_dt, sh_id",
+            "0 as SH_DECPOS, (select sum(d.sd_qty - coalesce(d.sd_retqty, 0)) from dcsaldet d where d.sd_shid = dcsalhead.sh_id and coalesce(d.sd_conflg, 0) = 0) as SD_QTY " &
+            "from dcsalhead where sh_brcod = @br and sh_cucod = @cu and coalesce(sh_conflg, 0) = 0 and coalesce(sh_flg, '') <> 'C' order by sh_dt, sh_id",
             "br", Trim(Brcod), "cu", Trim(Cuscod))
     End Function
 
     ''' <summary>The lines of delivery note Id with their products, for DCtoInv (and JOBBILL, a job's issue) to bill.</summary>
     Public Function fvGetPENDINGDCDETAILFORBILLING(ByVal sC As String, ByVal Id As Double) As DataSet
-        Return GetDataSet(sC, "select d.SD_ID, d.SD_PC, p.PM_NM, p.PM_BARCODE, d.SD_QTY, coalesce(nullif(d.sd_bun, 0), 1) as SD_BUN, d.SD_FRQ, d.SD_SRT, " &
+        Return GetDataSet(sC, "select d.SD_ID, d.SD_PC, p.PM_NM, p.PM_BARCODE, d.SD_QTY - coalesce(d.sd_retqty, 0) as SD_QTY, coalesce(nullif(d.sd_bun, 0), 1) as SD_BUN, d.SD_FRQ, d.SD_SRT, " &
             "coalesce(nullif(d.sd_un, 0), 1) as SD_UN, d.SD_MRP, d.SD_DISPER, p.PM_TPS, d.SD_AMT, d.SD_STID, p.PM_INV, d.SD_DISAMT, d.SD_LCOST, d.SD_DES, p.PM_CESS, " &
             "p.PM_CESS2, p.PM_ID, d.SD_PMID, d.SD_UOM, '' as SD_REM2, '' as SD_REM3 from dcsaldet d join promas p on p.pm_id = d.sd_pmid " &
-            "where d.sd_shid = @id and coalesce(d.sd_conflg, 0) = 0 order by d.sd_slno", "id", CLng(Id))
+            "where d.sd_shid = @id and coalesce(d.sd_conflg, 0) = 0 and d.sd_qty - coalesce(d.sd_retqty, 0) > 0 order by d.sd_slno", "id", CLng(Id))
+    End Function
+
+    ''' <summary>
+    ''' Saves a delivery note return of DCReturn (Ts: a serialised ClassBilling; Orddet: its lines, rows
+    ''' of TRD_* with the note line each comes from in TRD_SDID), numbered by the branch's br_dcretno:
+    ''' the stock comes back from st_dcqty into st_qty and the note line keeps what came back in
+    ''' sd_retqty. The answer is the return's number, or a text starting with Error.
+    ''' </summary>
+    Public Function fsUpdateDCreturn(ByRef Ts As String, ByVal sCons As String, ByVal DT As String, ByVal Usr As String, ByVal Decpos As Integer, ByVal Orddet As String, ByVal wusr As String, ByVal wpwd As String) As String
+        Try
+            Dim B As New XmlData(Ts)
+            Dim Brcod As String = B.Text("Brcod")
+            Dim Lines As List(Of XmlData) = SalesRows(Orddet).FindAll(Function(X) X.Text("TRD_PC") <> "")
+            If Lines.Count = 0 Then Return "Error No items"
+            Dim Rdt As Date = SalesDay(DT)
+            Using Cn As NpgsqlConnection = Connect(sCons)
+                Using Tr As NpgsqlTransaction = Cn.BeginTransaction()
+                    Dim Br As DataTable = Fill(Cn, "select br_id, coalesce(br_prefix, '') as br_prefix, coalesce(br_dcretno, 0) as br_dcretno from brmas where br_cod = @br for update", "",
+                        New Object() {"br", Brcod}).Tables(0)
+                    If Br.Rows.Count = 0 Then Return "Error Branch " & Brcod & " not found"
+                    Dim Brid As Long = CLng(Br.Rows(0)("br_id"))
+                    Dim Seq As Double = CDbl(Br.Rows(0)("br_dcretno")) + 1
+                    Dim Rno As String = Trim(CStr(Br.Rows(0)("br_prefix"))) & Seq.ToString(CultureInfo.InvariantCulture)
+                    Run(Cn, "update brmas set br_dcretno = @seq where br_id = @id", "seq", Seq, "id", Brid)
+                    Dim Shid As Long = CLng(Scalar(Cn, "insert into dcrethead (sh_no, sh_brcod, sh_brid, sh_dt, sh_tc, sh_typ, sh_cucod, sh_cuid, sh_name, sh_rc, sh_usr, sh_amt, sh_disamt, " &
+                        "sh_tax, sh_cess, sh_cess2, sh_coi, sh_offerdis, sh_orddt, sh_rem) values (@no, @br, @brid, @dt, '56', @typ, @cucod, @cuid, @name, @rc, @usr, @amt, @disamt, " &
+                        "@tax, @cess, @cess2, @coi, @offerdis, @orddt, @rem) returning sh_id",
+                        "no", Rno, "br", Brcod, "brid", Brid, "dt", Rdt, "typ", B.Int("Billtype"), "cucod", B.Text("Crcode"), "cuid", CLng(B.Num("Cuid")), "name", B.Text("Cuname"),
+                        "rc", B.Text("Rc"), "usr", Usr, "amt", B.Num("Tot"), "disamt", B.Num("Tdisamt"), "tax", B.Num("Taxamt"), "cess", B.Num("Cess"), "cess2", B.Num("Cess2"),
+                        "coi", B.Num("Coiamt"), "offerdis", B.Num("Offerdis"), "orddt", SalesDate(B.Text("Orderdate")), "rem", B.Text("Remark")))
+                    Dim Sl As Integer = 0
+                    For Each L As XmlData In Lines
+                        Sl += 1
+                        Dim V As Double, Q As Double, Acc As String = ""
+                        Dim Stid As Long = SalesLine(Cn, "dcretdet", Shid, Brcod, Brid, "56", Rno, Rdt, Sl, L, 0, B.Int("Ftyp"), 0, Decpos, V, Q, Acc)
+                        Run(Cn, "update dcretdet set sd_dcsdid = @sd where sd_shid = @id and sd_slno = @sl", "sd", CLng(L.Num("TRD_SDID")), "id", Shid, "sl", Sl)
+                        Run(Cn, "update dcsaldet set sd_retqty = coalesce(sd_retqty, 0) + @q where sd_id = @sd",
+                            "q", L.Num("TRD_QTY") * If(L.Num("TRD_BUN") = 0, 1, L.Num("TRD_BUN")), "sd", CLng(L.Num("TRD_SDID")))
+                        If Stid <> 0 Then Run(Cn, "update stomas set st_qty = coalesce(st_qty, 0) + @q, st_dcqty = coalesce(st_dcqty, 0) - @q where st_id = @id", "q", Q, "id", Stid)
+                    Next
+                    Tr.Commit()
+                    Return Rno
+                End Using
+            End Using
+        Catch ex As Exception
+            Console.Error.WriteLine("fsUpdateDCreturn: " & ex.Message)
+            Return "Error " & ex.Message
+        End Try
+    End Function
+
+    ''' <summary>A saved delivery note return's lines with its head and the notes they came from, for its print (DCReturn's View_DCBill).</summary>
+    Public Function fvRptDCRETURN(ByVal sConnStr As String, ByVal Billno As String, ByVal Brcod As String, ByVal wusr As String, ByVal wpwd As String) As DataSet
+        Return GetDataSet(sConnStr, "select h.sh_no, h.sh_dt, h.sh_cucod, h.sh_name, h.sh_rc, h.sh_amt, d.sd_slno, d.sd_pc, d.sd_pn, " &
+            "d.sd_qty / coalesce(nullif(d.sd_bun, 0), 1) as sd_qty, d.sd_srt, d.sd_amt, s.sd_no as dc_no " &
+            "from dcrethead h join dcretdet d on d.sd_shid = h.sh_id left join dcsaldet s on s.sd_id = d.sd_dcsdid " &
+            "where h.sh_no = @no and h.sh_brcod = @br order by d.sd_slno", "no", Trim(Billno), "br", Trim(Brcod))
     End Function
 
     Private Shared Function SalesTxt(ByVal Row As XmlNode, ByVal Name As String) As String

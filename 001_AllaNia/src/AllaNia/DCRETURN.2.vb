@@ -128,7 +128,7 @@ Partial Public Class DCReturn
         End Try
     End Sub
 
-    Private Sub BtnPrint_Click(sender As Object, e As EventArgs)
+    Private Sub BtnPrint_Click(sender As Object, e As EventArgs) Handles BtnPrint.Click
         ' Totals are refreshed first so the saved bill matches the grid.
         Calc_Total()
         If Len(Trim(TxtRc.Text)) = 0 Then
@@ -235,7 +235,7 @@ Partial Public Class DCReturn
     End Sub
 
 
-    Private Sub btnexit_Click(sender As Object, e As EventArgs)
+    Private Sub btnexit_Click(sender As Object, e As EventArgs) Handles btnexit.Click
         Me.Close()
     End Sub
 
@@ -629,7 +629,7 @@ Partial Public Class DCReturn
         TxtCrCode.Focus()
     End Sub
 
-    Private Sub BtnCopy_Click(sender As Object, e As EventArgs)
+    Private Sub BtnCopy_Click(sender As Object, e As EventArgs) Handles BtnCopy.Click
         GrpCopy.Visible = True
         GrpCopy.BringToFront()
         TxtCno.Text = Billdata.Billno

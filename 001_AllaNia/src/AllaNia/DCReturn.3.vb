@@ -57,7 +57,7 @@ Partial Public Class DCReturn
         End If
         search.ShowDialog()
     End Sub
-    Private Sub CmdCust_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CmdCust_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdCust.Click
         Get_Pending()
 
     End Sub
@@ -184,7 +184,7 @@ Partial Public Class DCReturn
     ''' grid order. TxtRc is overwritten for each ticked note, so the salesman code of the last
     ''' ticked note is the one kept.
     ''' </summary>
-    Private Sub BtnPexit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BtnPexit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnPexit.Click
 
 
         FraPending.Visible = False
@@ -260,7 +260,7 @@ Partial Public Class DCReturn
         KtFlex1.Focus()
 
     End Sub
-    Private Sub DgvPend_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DgvPend_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DgvPend.CellDoubleClick
         Get_PendingdcDetail(rnull(DgvPend.Rows(DgvPend.CurrentRow.Index).Cells("iD").Value))
     End Sub
     Private Sub BtnHeaderMin_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnHeaderMin.Click
@@ -295,7 +295,7 @@ Partial Public Class DCReturn
         drag = False
     End Sub
 
-    Private Sub KtFlex1_RowColChange(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub KtFlex1_RowColChange(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles KtFlex1.RowColChange
         ' Until a row has a product code in column 1, the cursor is sent back to column 1, so the
         ' other columns of that row cannot be reached.
         If KtFlex1.Col >= 1 And Len(Trim(RnullS(KtFlex1.TextMatrix(KtFlex1.Row, 1)))) = 0 Then
@@ -307,7 +307,7 @@ Partial Public Class DCReturn
     ''' Loads a held bill from the HOLD folder under the startup path, replacing the grid. An empty
     ''' selection exits before the grid is cleared.
     ''' </summary>
-    Private Sub ListHold_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub ListHold_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ListHold.KeyDown
 
         If e.KeyCode = Keys.Enter Then
             Dim Taxamount, Discamount, Tamt, Gros, Total As Double
@@ -419,7 +419,7 @@ Partial Public Class DCReturn
         CmbCopyFormat.SelectedIndex = 0
     End Sub
 
-    Private Sub Btnsubexit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Btnsubexit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btnsubexit.Click
         PanelMain.Enabled = True
         FraSub.Visible = False
         TxtCrCode.Focus()
@@ -434,7 +434,7 @@ Partial Public Class DCReturn
         Dgvsub.DataSource = Nothing
         TxtSub.Focus()
     End Sub
-    Private Sub TxtSub_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+    Private Sub TxtSub_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtSub.Validating
         Dim DT As New DataTable
         Dim ds As New DataSet
         DT = New DataTable
@@ -484,7 +484,7 @@ Partial Public Class DCReturn
 
     End Sub
 
-    Private Sub DgvPend_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub DgvPend_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles DgvPend.MouseClick
         Try
             ' A click anywhere on a row flips its Sel tick. With no current row, the exception is
             ' swallowed and nothing changes.

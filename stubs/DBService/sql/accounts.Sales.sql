@@ -241,3 +241,13 @@ create table redeem (
     rd_brcod citext,
     rd_rmcod citext
 );
+
+-- Delivery note returns (DCReturn, fsUpdateDCreturn): lines taken back from open notes, each naming
+-- its note line (sd_dcsdid); the note line keeps the quantity returned in sd_retqty, and only the
+-- rest is pending. The Branch Master's br_dcretno counts the returns.
+create table dcrethead (like dcsalhead including defaults including identity);
+alter table dcrethead add primary key (sh_id);
+create table dcretdet (like dcsaldet including defaults including identity);
+alter table dcretdet add primary key (sd_id);
+alter table dcsaldet add column sd_retqty float8 default 0;
+alter table brmas add column if not exists br_dcretno numeric(18) default 0;
