@@ -199,8 +199,8 @@ Partial Public Class DCReturn
 
         For i As Integer = 0 To DgvPend.Rows.Count - 1
             If DgvPend.Rows(i).Cells("Sel").Value = True Then
-                TxtRc.Text = rnull(DgvPend.Rows(i).Cells("RC").Value)
-                Call RctDataFn.GetDcPendingDetailforbilling(Dt, rnull(DgvPend.Rows(i).Cells("ID").Value))
+                TxtRc.Text = RnullS(DgvPend.Rows(i).Cells("RC").Value)
+                Call RctDataFn.GetDcPendingDetailforbilling(Dt, rnull(DgvPend.Rows(i).Cells("Id").Value))
 
                 For Each r As DataRow In Dt.Rows
                     m_Count = m_Count + 1
@@ -243,7 +243,7 @@ Partial Public Class DCReturn
                     ' Columns 27 and 29 carry the source note ID and note line ID for each
                     ' returned line. Column 28 keeps a second copy of the loaded bundle quantity
                     ' next to column 3.
-                    KtFlex1.TextMatrix(KtFlex1.Rows - 1, 27) = rnull(DgvPend.Rows(i).Cells("ID").Value)
+                    KtFlex1.TextMatrix(KtFlex1.Rows - 1, 27) = rnull(DgvPend.Rows(i).Cells("Id").Value)
                     KtFlex1.TextMatrix(KtFlex1.Rows - 1, 28) = (rnull(r("SD_QTY")) / (rnull(r("SD_BUN"))))
                     KtFlex1.TextMatrix(KtFlex1.Rows - 1, 29) = (rnull(r("SD_ID")))
                     KtFlex1.Rows = KtFlex1.Rows + 1
@@ -261,7 +261,7 @@ Partial Public Class DCReturn
 
     End Sub
     Private Sub DgvPend_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DgvPend.CellDoubleClick
-        Get_PendingdcDetail(rnull(DgvPend.Rows(DgvPend.CurrentRow.Index).Cells("iD").Value))
+        Get_PendingdcDetail(rnull(DgvPend.Rows(DgvPend.CurrentRow.Index).Cells("Id").Value))
     End Sub
     Private Sub BtnHeaderMin_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnHeaderMin.Click
         Me.WindowState = FormWindowState.Minimized

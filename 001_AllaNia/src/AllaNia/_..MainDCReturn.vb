@@ -219,7 +219,7 @@ Partial Public Class DCReturn
         With DgvPend.Columns
             ' Id and RC are hidden but kept in the bound table so a selected row can still be read
             ' back.
-            .Item("id").Visible = False
+            .Item("Id").Visible = False
             .Item("RC").Visible = False
         End With
         DgvPend.Focus()

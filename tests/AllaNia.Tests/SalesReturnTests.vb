@@ -1,0 +1,98 @@
+Imports allaNia
+
+''' <summary>The last sales jobs (issue 16): DC Return (Inventory > Transactions) and Bill Edit
+''' (Inventory > Tools). Codes start with S3 so no other test meets them.</summary>
+Public Class SalesReturnTests
+    ''' <summary>Product code at rate with qty in stock at HO, sold to the sales account S3SALES.</summary>
+    Private Shared Sub Product(code As String, rate As Double, qty As Double)
+        T2.Account("S3SALES", "S3 SALES ACCOUNT", "SA")
+        Dim Srv As New DBService.DBService With {.Url = m_URL}
+        For Each s In {"insert into promas (pm_cod, pm_nm, pm_un, pm_srt, pm_mrp, pm_saaccod) select '" & code & "', 'ITEM " & code & "', 1, " & rate & ", " & rate & ", 'S3SALES' where not exists (select 1 from promas where pm_cod = '" & code & "')",
+                       "insert into stomas (st_cod, st_pmid, st_brcod, st_qty, st_nrt, st_srt, st_mrp) select '" & code & "', pm_id, 'HO', " & qty & ", " & rate / 2 & ", " & rate & ", " & rate & " from promas where pm_cod = '" & code & "' and not exists (select 1 from stomas where st_cod = '" & code & "')"}
+            Assert.True(Srv.fbUPDAquery(m_Constring, s, "", ""), s)
+        Next
+    End Sub
+
+    Private Shared Function Stock(code As String) As Double
+        Return Val(Screens.Scalar("select sum(st_qty) from stomas where st_cod = '" & code & "' and st_brcod = 'HO'"))
+    End Function
+
+    ''' <summary>A delivery note of qty of code to C001, saved as Billing's DC mode saves it.</summary>
+    Private Shared Function DcNote(code As String, rate As Double, qty As Double) As String
+        Dim dc As New ClassBilling With {.Billtype = 2, .Brcod = "HO", .Crcode = "C001", .Rc = "R01", .Tot = rate * qty, .Netamt = rate * qty, .BillDate = m_Date,
+                                         .Orddet = "<NewDataSet><Table><TRD_PC>" & code & "</TRD_PC><TRD_QTY>" & qty & "</TRD_QTY><TRD_BUN>1</TRD_BUN><TRD_SRT>" & rate & "</TRD_SRT></Table></NewDataSet>",
+                                         .Paydet = "", .Offerdet = "", .AddLessDet = ""}
+        Dim msg As String = ""
+        Call New ClassBillingFn().UpdateOFFERBill(dc, msg)
+        Assert.True(dc.Billno <> "", msg)
+        Return dc.Billno
+    End Function
+
+    Private Shared Sub Close()
+        Ui.CloseModalForms = True
+        Ui.AnswerYes = True
+        Try
+            CloseAll()
+        Finally
+            Ui.CloseModalForms = False
+            Ui.AnswerYes = False
+        End Try
+    End Sub
+
+    ''' <summary>The text of the report the viewer shows, exported as PDF.</summary>
+    Private Shared Function Printed() As String
+        Ui.Until(Function() Ui.Open(Of Rpt_Viewer)() IsNot Nothing)
+        Dim v = Ui.Open(Of Rpt_Viewer)()
+        Dim bar = v.CrptV.Controls.OfType(Of ToolStrip)().First()
+        Dim file = IO.Path.Combine(IO.Path.GetTempPath(), "s3-" & Guid.NewGuid().ToString("N") & ".pdf")
+        Ui.SaveAs = file
+        bar.Items.Cast(Of ToolStripItem)().First(Function(i) i.Text = "Export").PerformClick()
+        Ui.Until(Function() IO.File.Exists(file))
+        v.Close()
+        Return IO.File.ReadAllText(file, Text.Encoding.ASCII)
+    End Function
+
+    <Fact>
+    Public Sub A_delivery_note_is_returned_and_its_stock_comes_back()
+        Ui.Run(Sub()
+                   Dim m = T2.Admin()
+                   Product("S3DR", 12, 20)
+                   Dim was = Stock("S3DR")
+                   Dim no = DcNote("S3DR", 12, 3)
+                   Assert.Equal(was - 3, Stock("S3DR"))
+                   Dim f = Screens.OpenFrom(Of DCReturn)(m.DCReturnToolStripMenuItem)
+                   f.TxtCrCode.Text = "C001"
+                   Assert.False(Screens.Validate(f, "TxtCrCode_Validating"))
+                   f.CmdCust.PerformClick()
+                   Dim pend = CType(f.DgvPend.DataSource, DataTable)
+                   f.DgvPend.DataSource = Nothing
+                   f.DgvPend.DataSource = pend
+                   pend.Select("DCNo = '" & no & "'").Single()("Sel") = True
+                   f.BtnPexit.PerformClick()
+                   Assert.Equal("S3DR", f.KtFlex1.TextMatrix(1, 1))
+                   ' Two of the three come back.
+                   f.KtFlex1.TextMatrix(1, 3) = "2"
+                   f.BtnPrint.PerformClick()
+                   Dim pdf = Printed()
+                   Assert.Contains("S3DR", pdf)
+                   Assert.Equal(was - 1, Stock("S3DR"))
+                   Assert.Equal("1", Screens.Scalar("select sum(d.sd_qty - d.sd_retqty) from dcsaldet d join dcsalhead h on h.sh_id = d.sd_shid where h.sh_no = '" & no & "' and h.sh_brcod = 'HO'"))
+                   Assert.Equal("24", Screens.Scalar("select h.sh_amt from dcrethead h join dcretdet d on d.sd_shid = h.sh_id where d.sd_pc = 'S3DR' order by h.sh_id desc"))
+                   Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub A_delivery_note_return_without_a_customer_is_refused()
+        Ui.Run(Sub()
+                   Dim m = T2.Admin()
+                   Dim before = Screens.Scalar("select count(*) from dcrethead")
+                   Dim f = Screens.OpenFrom(Of DCReturn)(m.DCReturnToolStripMenuItem)
+                   f.TxtRc.Text = "R01"
+                   f.BtnPrint.PerformClick()
+                   Assert.Equal("Customer Code Not Entered", Ui.LastMessage())
+                   Assert.Equal(before, Screens.Scalar("select count(*) from dcrethead"))
+                   Close()
+               End Sub)
+    End Sub
+End Class
