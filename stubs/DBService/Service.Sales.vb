@@ -1,5 +1,5 @@
 ' Stand-in for the DBService web service: the web methods of the sales screens (POSNEW's counters,
-' favourites and voided lines; CounterOpen, CounterClose; Billing's sales bills and delivery notes, their prints and the bill cancel; DCReturn's delivery note returns).
+' favourites and voided lines; CounterOpen, CounterClose; Billing's sales bills and delivery notes, their prints and the bill cancel; DCReturn's delivery note returns; BillEdit's load and save of a bill).
 Imports System.Globalization
 Imports System.Xml
 Imports Npgsql
@@ -99,9 +99,23 @@ Partial Public Class DBService
                         "from brmas where br_cod = @br for update", "", New Object() {"br", Brcod}).Tables(0)
                     If Br.Rows.Count = 0 Then Return "Error Branch " & Brcod & " not found"
                     Dim Brid As Long = CLng(Br.Rows(0)("br_id"))
-                    Dim Seq As Double = CDbl(Br.Rows(0)(Counter)) + 1
-                    Dim Billno As String = Trim(CStr(Br.Rows(0)("br_prefix"))) & Seq.ToString(CultureInfo.InvariantCulture)
-                    Run(Cn, "update brmas set " & Counter & " = @seq where br_id = @id", "seq", Seq, "id", Brid)
+                    ' A bill that names its saved number and id (BillEdit) is saved again under them: its stock comes
+                    ' back and its lines, payments, add/less, offers and voucher go before it is written anew.
+                    Dim Old As Object = If(Btyp = 0 AndAlso B.Text("Billno") <> "", Scalar(Cn, "select sh_id from salhead where sh_no = @no and sh_brcod = @br and sh_id = @id and coalesce(sh_flg, '') <> 'C'",
+                        "no", B.Text("Billno"), "br", Brcod, "id", CLng(B.Num("Salid"))), Nothing)
+                    Dim Billno As String = B.Text("Billno")
+                    If Old IsNot Nothing Then
+                        Run(Cn, "update stomas set st_qty = coalesce(st_qty, 0) + d.q from (select sd_stid, sum(coalesce(sd_qty, 0) + coalesce(sd_frq, 0)) as q from saldet " &
+                            "where sd_shid = @id group by sd_stid) d where stomas.st_id = d.sd_stid", "id", CLng(Old))
+                        For Each T As String In {"delete from saldet where sd_shid = @id", "delete from saladdless where sa_shid = @id", "delete from saloffer where so_shid = @id",
+                                                 "delete from credit where cr_shid = @id and cr_brcod = @br", "delete from ledger where le_vtyp = '02' and le_rn = @no and le_bc = @br", "delete from salhead where sh_id = @id"}
+                            Run(Cn, T, "id", CLng(Old), "br", Brcod, "no", Billno)
+                        Next
+                    Else
+                        Dim Seq As Double = CDbl(Br.Rows(0)(Counter)) + 1
+                        Billno = Trim(CStr(Br.Rows(0)("br_prefix"))) & Seq.ToString(CultureInfo.InvariantCulture)
+                        Run(Cn, "update brmas set " & Counter & " = @seq where br_id = @id", "seq", Seq, "id", Brid)
+                    End If
                     Dim Salid As Long = CLng(Scalar(Cn, "insert into " & Hd & " (sh_no, sh_brcod, sh_brid, sh_dt, sh_tc, sh_typ, sh_cucod, sh_cuid, sh_name, sh_mobile, sh_rc, sh_usr, " &
                         "sh_amt, sh_disamt, sh_disper, sh_offerdis, sh_tax, sh_cess, sh_cess2, sh_coi, sh_add, sh_cashrcvd, sh_baltopay, sh_cramt, sh_sramt, sh_srno, sh_ratetyp, " &
                         "sh_ordno, sh_orddt, sh_ohid, sh_ship1, sh_ship2, sh_ship3, sh_ship4, sh_rem) values (@no, @br, @brid, @dt, @tc, @typ, @cucod, @cuid, @name, @mobile, @rc, @usr, " &
@@ -809,6 +823,22 @@ Partial Public Class DBService
             "d.sd_qty / coalesce(nullif(d.sd_bun, 0), 1) as sd_qty, d.sd_srt, d.sd_amt, s.sd_no as dc_no " &
             "from dcrethead h join dcretdet d on d.sd_shid = h.sh_id left join dcsaldet s on s.sd_id = d.sd_dcsdid " &
             "where h.sh_no = @no and h.sh_brcod = @br order by d.sd_slno", "no", Trim(Billno), "br", Trim(Brcod))
+    End Function
+
+    ''' <summary>A saved sales bill's head (Tables(0)) and lines with their products (Tables(1)), for BillEdit to load.</summary>
+    Public Function fvGetFORBILLEDIT(ByVal sC As String, ByVal Brcod As String, ByVal Billno As String) As DataSet
+        Using Cn As NpgsqlConnection = Connect(sC)
+            Dim Ds As DataSet = Fill(Cn, "select sh_id, sh_cucod, sh_ordno, sh_orddt, sh_disper, sh_rc, sh_dt, sh_mobile, sh_rem, sh_offerdis from salhead " &
+                "where sh_no = @no and sh_brcod = @br and coalesce(sh_flg, '') <> 'C'", "", New Object() {"no", Trim(Billno), "br", Trim(Brcod)})
+            Dim Ld As DataSet = Fill(Cn, "select d.SD_ID, d.SD_PC, p.PM_NM, d.SD_QTY, coalesce(nullif(d.sd_bun, 0), 1) as SD_BUN, d.SD_FRQ, d.SD_SRT, coalesce(nullif(d.sd_un, 0), 1) as SD_UN, " &
+                "d.SD_MRP, d.SD_DISPER, d.SD_STPER, d.SD_AMT, d.SD_STID, p.PM_INV, d.SD_LCOST, p.PM_CESS, p.PM_CESS2, d.SD_PMID, d.SD_UOM from salhead h join saldet d on d.sd_shid = h.sh_id " &
+                "left join promas p on p.pm_id = d.sd_pmid where h.sh_no = @no and h.sh_brcod = @br and coalesce(h.sh_flg, '') <> 'C' order by d.sd_slno", "", New Object() {"no", Trim(Billno), "br", Trim(Brcod)})
+            Dim T As DataTable = Ld.Tables(0)
+            Ld.Tables.Remove(T)
+            T.TableName = "Table1"
+            Ds.Tables.Add(T)
+            Return Ds
+        End Using
     End Function
 
     Private Shared Function SalesTxt(ByVal Row As XmlNode, ByVal Name As String) As String

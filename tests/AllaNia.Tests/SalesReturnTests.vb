@@ -95,4 +95,46 @@ Public Class SalesReturnTests
                    Close()
                End Sub)
     End Sub
+    <Fact>
+    Public Sub A_bill_is_loaded_edited_and_saved_again()
+        Ui.Run(Sub()
+                   Dim m = T2.Admin()
+                   Product("S3BE", 10, 50)
+                   Dim was = Stock("S3BE")
+                   Dim bill As New ClassBilling With {.Billtype = 0, .Brcod = "HO", .Crcode = "C001", .Rc = "R01", .Tot = 20, .Netamt = 20, .BillDate = m_Date,
+                                                      .Orddet = "<NewDataSet><Table><TRD_PC>S3BE</TRD_PC><TRD_QTY>2</TRD_QTY><TRD_BUN>1</TRD_BUN><TRD_SRT>10</TRD_SRT></Table></NewDataSet>",
+                                                      .Paydet = "", .Offerdet = "", .AddLessDet = ""}
+                   Dim msg As String = ""
+                   Call New ClassBillingFn().UpdateOFFERBill(bill, msg)
+                   Assert.True(bill.Billno <> "", msg)
+                   Dim f = Screens.OpenFrom(Of BillEdit)(m.BillEditToolStripMenuItem)
+                   f.TxtBillno.Text = bill.Billno
+                   Assert.False(Screens.Validate(f, "TxtBillno_Validating"))
+                   Assert.Equal("S3BE", f.KtFlex1.TextMatrix(1, 1))
+                   Assert.Equal(2.0, Val(f.KtFlex1.TextMatrix(1, 3)))
+                   f.KtFlex1.TextMatrix(1, 3) = "5"
+                   Ui.CloseModalForms = True
+                   Try
+                       f.BtnPrint.PerformClick()
+                   Finally
+                       Ui.CloseModalForms = False
+                   End Try
+                   Assert.Equal("1", Screens.Scalar("select count(*) from salhead where sh_no = '" & bill.Billno & "' and sh_brcod = 'HO'"))
+                   Assert.Equal("50", Screens.Scalar("select sh_amt from salhead where sh_no = '" & bill.Billno & "' and sh_brcod = 'HO'"))
+                   Assert.Equal(was - 5, Stock("S3BE"))
+                   Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub An_unknown_bill_number_is_not_loaded_for_edit()
+        Ui.Run(Sub()
+                   Dim m = T2.Admin()
+                   Dim f = Screens.OpenFrom(Of BillEdit)(m.BillEditToolStripMenuItem)
+                   f.TxtBillno.Text = "S3NOBILL"
+                   Assert.True(Screens.Validate(f, "TxtBillno_Validating"))
+                   Assert.Equal("", Trim(f.KtFlex1.TextMatrix(1, 1)))
+                   Close()
+               End Sub)
+    End Sub
 End Class

@@ -19,7 +19,7 @@ Partial Public Class BillEdit
     Friend WithEvents CmbRtyp As System.Windows.Forms.ComboBox
 
 #Region "KtValidate"
-    Private Sub KtFlex1_KtValidate(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub KtFlex1_KtValidate(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles KtFlex1.KtValidate
         Dim StTab As New DataTable
         If KtFlex1.Col = 1 Then
             ' A lone "." in the code column ends item entry and moves to Save without any lookup.

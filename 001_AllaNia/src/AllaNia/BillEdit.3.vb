@@ -197,7 +197,7 @@ Partial Public Class BillEdit
 
 #Region "Events"
 
-    Private Sub Billing_Activated(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Billing_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         ' Restores normal size whenever the form is activated.
         Me.WindowState = FormWindowState.Normal
 
@@ -206,7 +206,7 @@ Partial Public Class BillEdit
     Private Sub Billing_CausesValidationChanged(ByVal sender As Object, ByVal e As System.EventArgs)
     End Sub
 
-    Private Sub SpRct_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub SpRct_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If MsgBox("Do You Want to Exit", MsgBoxStyle.Question Or MsgBoxStyle.YesNo Or MsgBoxStyle.DefaultButton2) = vbYes Then
             ' Each half is padded with spaces and then cut to exactly 20 characters, which makes
             ' two 20-character display lines. "       COUNTER" is 14 characters and gets 6 spaces.
@@ -224,7 +224,7 @@ Partial Public Class BillEdit
     End Sub
 
 
-    Private Sub SpRct_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub SpRct_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
             ' Escape first closes the sub panel and gives the main panel back, and it does this
             ' without asking to exit.
@@ -287,11 +287,11 @@ Partial Public Class BillEdit
 
     End Sub
 
-    Private Sub SpRct_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub SpRct_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
 
     End Sub
 
-    Private Sub SpRct_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SpRct_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The service URL has to be set before settings or branch data are fetched through it.
         DbService1.Url = m_URL
         syscFn.GET_SETTINGS(Sysc, DbService1)

@@ -6,7 +6,7 @@ Partial Public Class BillEdit
     Inherits System.Windows.Forms.Form
 
     Private Sub Calc_Addlesstotal()
-        ' On Error Resume Next
+        On Error Resume Next
         Dim i As Integer
         Dim lastot As Double = 0
         For i = 0 To DgvAddLess.Rows.Count - 1
@@ -77,7 +77,7 @@ Partial Public Class BillEdit
         ' net.
         Call Calc_Addlesstotal()
     End Sub
-    Private Sub KtFlex1_RowColChange(sender As Object, e As EventArgs)
+    Private Sub KtFlex1_RowColChange(sender As Object, e As EventArgs) Handles KtFlex1.RowColChange
         ' In a row with no product code the cursor is held on the code column.
         If KtFlex1.Col >= 1 And Len(Trim(RnullS(KtFlex1.TextMatrix(KtFlex1.Row, 1)))) = 0 Then
             KtFlex1.Col = 1
@@ -90,7 +90,7 @@ Partial Public Class BillEdit
             LblPack1.ForeColor = Color.Green
         End If
     End Sub
-    Private Sub txtorderno_Validating(sender As Object, e As CancelEventArgs)
+    Private Sub txtorderno_Validating(sender As Object, e As CancelEventArgs) Handles txtorderno.Validating
         If Not Len(Trim(txtorderno.Text)) = 0 Then
             Billdata.Orderno = Trim(txtorderno.Text)
             BilldataFn.CHECK_LPO(Billdata, txtBranch.Text)
@@ -332,7 +332,7 @@ Partial Public Class BillEdit
 
     End Sub
 
-    Private Sub TxtBillno_Validating(sender As Object, e As CancelEventArgs)
+    Private Sub TxtBillno_Validating(sender As Object, e As CancelEventArgs) Handles TxtBillno.Validating
         Dim Ds89 As New DataSet
         Dim Dt89 As New DataTable
         Dim dttran As New DataTable
@@ -416,7 +416,7 @@ Partial Public Class BillEdit
 
     End Sub
 
-    Private Sub TxtDisper_Validating(sender As Object, e As CancelEventArgs)
+    Private Sub TxtDisper_Validating(sender As Object, e As CancelEventArgs) Handles TxtDisper.Validating
         Call Calc_Total()
     End Sub
 

@@ -177,7 +177,7 @@ cloop:
     Private Sub txtUserID_Validating(ByVal sender As Object, ByVal e As CancelEventArgs)
 
     End Sub
-    Private Sub txtPassword_Validating(ByVal sender As Object, ByVal e As CancelEventArgs)
+    Private Sub txtPassword_Validating(ByVal sender As Object, ByVal e As CancelEventArgs) Handles txtPassword.Validating
         ' A blank password, or one whose trimmed text differs from the stored user password, keeps
         ' focus here.
         If Len(Trim(txtPassword.Text)) = 0 Then
@@ -293,10 +293,10 @@ cloop:
         Calc_PayTotal()
         BtnCashOk.Focus()
     End Sub
-    Private Sub TxtRc_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub TxtRc_KeyDown(sender As Object, e As KeyEventArgs) Handles TxtRc.KeyDown
         If e.KeyCode = Keys.F3 Then m_srchRepMas(TxtRc)
     End Sub
-    Private Sub TxtRc_Validating(sender As Object, e As CancelEventArgs)
+    Private Sub TxtRc_Validating(sender As Object, e As CancelEventArgs) Handles TxtRc.Validating
         'Validating
         If btnexit.Focused Or CmdCust.Focused Then Exit Sub
         Repdatafn.GetRepMas(TxtRc.Text, RepData)
@@ -311,7 +311,7 @@ cloop:
     End Sub
     Private Sub txtBranch_GiveFeedback(sender As Object, e As GiveFeedbackEventArgs)
     End Sub
-    Private Sub txtBranch_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub txtBranch_KeyDown(sender As Object, e As KeyEventArgs) Handles txtBranch.KeyDown
 
         Try
             ' The code is cleared before the branch search opens.
@@ -321,7 +321,7 @@ cloop:
         End Try
 
     End Sub
-    Private Sub txtBranch_Validating(sender As Object, e As CancelEventArgs)
+    Private Sub txtBranch_Validating(sender As Object, e As CancelEventArgs) Handles txtBranch.Validating
 
         Try
 
@@ -344,7 +344,7 @@ cloop:
         End Try
 
     End Sub
-    Private Sub Txtcancbrcod_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub Txtcancbrcod_KeyDown(sender As Object, e As KeyEventArgs) Handles Txtcancbrcod.KeyDown
 
         Try
             If e.KeyCode = Keys.F3 Then m_SrchBranch(Txtcancbrcod)
@@ -360,7 +360,7 @@ cloop:
 
         End Try
     End Sub
-    Private Sub Txtcancbrcod_Validating(sender As Object, e As CancelEventArgs)
+    Private Sub Txtcancbrcod_Validating(sender As Object, e As CancelEventArgs) Handles Txtcancbrcod.Validating
 
         Try
 
