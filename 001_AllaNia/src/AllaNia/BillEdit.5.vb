@@ -18,7 +18,7 @@ Partial Public Class BillEdit
 
     Dim TUstock As Double
 
-    Dim OfferDt3, OfferDt2 As DataTable
+    Dim OfferDt3, OfferDt2 As New DataTable
 
     Dim OfAmt As Double
 
@@ -64,6 +64,9 @@ Partial Public Class BillEdit
 
             Next
             '==================================================
+            For Each C As String In New String() {"Description", "qty", "Amount", "OM_ID", "oe_pmcod", "om_name", "om_pmcod", "om_amt", "om_qty", "om_dis", "om_typ", "oe_qty", "oe_srt"}
+                If Not OfferDt3.Columns.Contains(C) Then OfferDt3.Columns.Add(New DataColumn(C, GetType(String)))
+            Next
             For Each row As DataRow In OfferDt2.Rows
                 Ofdesc = ""
                 JoinCond = ""
