@@ -630,5 +630,57 @@ Partial Public Class MainFormOLD
         End If
     End Sub
 
+    ''' <summary>
+    ''' Inventory report windows also open a new instance on each click, with no loaded check.
+    ''' </summary>
+    Private Sub InventoryReports_DropDownItemClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolStripItemClickedEventArgs) Handles InventoryReports.DropDownItemClicked
+        If e.ClickedItem.Name = "Expiry_List" Then
+            Dim M As New ExpList
+            M.MdiParent = Me
+            M.Show()
+        ElseIf e.ClickedItem.Name = "Dept_Wise_Sales" Then
+            Dim M As New DeptwiseSales
+            M.MdiParent = Me
+            M.Show()
+        ElseIf e.ClickedItem.Name = "Sales_Return_Register" Then
+            Dim M As New SalesRetRegisterNew
+            M.MdiParent = Me
+            M.Show()
+        ElseIf e.ClickedItem.Name = "Purchase_Register" Then
+            Dim M As New PurchaseRegNew
+            M.MdiParent = Me
+            M.Show()
+        ElseIf e.ClickedItem.Name = "Productwise_GP" Then
+            Dim M As New GPProdNew
+            M.MdiParent = Me
+            M.Show()
+        ElseIf e.ClickedItem.Name = "Cancelled_Bills" Then
+            ' The Cancelled_Bills item opens OLDCancelledReport.
+            Dim M As New OLDCancelledReport
+            M.MdiParent = Me
+            M.Show()
+        ElseIf e.ClickedItem.Name = "Datewise_GP" Then
+            Dim M As New GpDate
+            M.MdiParent = Me
+            M.Show()
+        ElseIf e.ClickedItem.Name = "Item_List" Then
+            Dim M As New ProductlistNew
+            M.MdiParent = Me
+            M.Show()
+        ElseIf e.ClickedItem.Name = "Stock_Statement" Then
+            Dim M As New StockStatementNEW
+            M.MdiParent = Me
+            M.Show()
+        Else
+
+        End If
+    End Sub
+
+    Private Sub BillWiseSalesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BillWiseSalesToolStripMenuItem.Click
+        Dim M As New SalRegDet
+        M.MdiParent = Me
+        M.Show()
+    End Sub
+
 End Class
 End Namespace

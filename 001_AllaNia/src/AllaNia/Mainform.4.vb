@@ -1043,5 +1043,71 @@ Partial Public Class Mainform
         form.Show()
     End Sub
 
+    Private Sub BillwiseSalesToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BillwiseSalesToolStripMenuItem.Click
+        ' Bill-wise sales opens SalRegDet.
+        Dim form As New SalRegDet
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    Private Sub SalesReturnRegisterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalesReturnRegisterToolStripMenuItem.Click
+        ' Separate from the accounts sales return register, which opens AcSalesRetRegNew.
+        Dim form As New SalesRetRegisterNew
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    Private Sub SalesReturnDetailedRegisterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SalesReturnDetailedRegisterToolStripMenuItem.Click
+        Dim form As New SRetRegDet
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    Private Sub DCRegisterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DCRegisterToolStripMenuItem.Click
+        Dim form As New DcRegister
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    Private Sub DCRegisterDetailedToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DCRegisterDetailedToolStripMenuItem.Click
+        Dim form As New DCRegDet
+        form.MdiParent = Me
+        form.Show()
+
+    End Sub
+
+    Private Sub QuotationRegisterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles QuotationRegisterToolStripMenuItem.Click
+        Dim form As New QTNRegNew
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    Private Sub QuotationStatusToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles QuotationStatusToolStripMenuItem.Click
+        Dim form As New QuoteStatus
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    Private Sub ToolStripMenuquotdetreg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuquotdetreg.Click
+        Dim form As New QuotDetReg
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    Private Sub TransferRegisterToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TransferRegisterToolStripMenuItem.Click
+        Dim form As New TfrRegisterNew
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
+    ''' <summary>
+    ''' Like Aclist, TfrRegDet names both the menu field and the form type created here.
+    ''' </summary>
+    Private Sub TfrRegDet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TfrRegDet.Click
+        Dim form As New TfrRegDet
+        form.MdiParent = Me
+        form.Show()
+    End Sub
+
 End Class
 End Namespace
