@@ -100,8 +100,9 @@ Partial Public Class DBService
                     If Br.Rows.Count = 0 Then Return "Error Branch " & Brcod & " not found"
                     Dim Brid As Long = CLng(Br.Rows(0)("br_id"))
                     ' A bill that names its saved number and id (BillEdit) is saved again under them: its stock comes
-                    ' back and its lines, payments, add/less, offers and voucher go before it is written anew.
-                    Dim Old As Object = If(Btyp = 0 AndAlso B.Text("Billno") <> "", Scalar(Cn, "select sh_id from salhead where sh_no = @no and sh_brcod = @br and sh_id = @id and coalesce(sh_flg, '') <> 'C'",
+                    ' back and its lines, payments, add/less, offers and voucher go before it is written anew. Billing's
+                    ' copy and cancel boxes leave a bill they found (BillExists) on the same object: that one is not edited.
+                    Dim Old As Object = If(Btyp = 0 AndAlso B.Text("Billno") <> "" AndAlso B.Text("BillExists") <> "true", Scalar(Cn, "select sh_id from salhead where sh_no = @no and sh_brcod = @br and sh_id = @id and coalesce(sh_flg, '') <> 'C'",
                         "no", B.Text("Billno"), "br", Brcod, "id", CLng(B.Num("Salid"))), Nothing)
                     Dim Billno As String = B.Text("Billno")
                     If Old IsNot Nothing Then
