@@ -95,6 +95,7 @@ Public Class SalesReturnTests
                    Close()
                End Sub)
     End Sub
+
     <Fact>
     Public Sub A_bill_is_loaded_edited_and_saved_again()
         Ui.Run(Sub()
