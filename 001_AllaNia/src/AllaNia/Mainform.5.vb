@@ -757,5 +757,11 @@ Partial Public Class Mainform
         q.Show()
     End Sub
 
+    Private Sub salesordrpt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles salesordrpt.Click
+        Dim s As New SalesOrderRegister
+        s.MdiParent = Me
+        s.Show()
+    End Sub
+
 End Class
 End Namespace

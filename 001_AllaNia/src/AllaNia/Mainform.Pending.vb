@@ -24,12 +24,5 @@ Partial Public Class Mainform
         billsale.Show()
     End Sub
 
-    ' from Mainform.5.vb: SalesOrderRegister
-    Private Sub salesordrpt_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles salesordrpt.Click
-        Dim s As New SalesOrderRegister
-        s.MdiParent = Me
-        s.Show()
-    End Sub
-
 End Class
 End Namespace
