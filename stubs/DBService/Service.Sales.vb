@@ -30,20 +30,18 @@ Partial Public Class DBService
     ''' </summary>
     Public Function fbCLOSE_COUNTERS(ByVal USR As String, ByVal DT As String, ByVal COUID As Double, ByVal XS As String, ByVal sCons As String) As Boolean
         Try
-            Dim Doc As New XmlDocument
-            Doc.LoadXml(XS)
+            Dim Rows As List(Of XmlData) = TableRows(XS)
             Using Cn As NpgsqlConnection = Connect(sCons)
                 Using Tr As NpgsqlTransaction = Cn.BeginTransaction()
                     Dim Tot As Double = 0
                     Dim Sl As Integer = 0
-                    For Each R As XmlNode In Doc.DocumentElement.ChildNodes
-                        If Not TypeOf R Is XmlElement Then Continue For
-                        Dim Qty As Double = SalesNum(R, "D_QTY")
+                    For Each R As XmlData In Rows
+                        Dim Qty As Double = R.Num("D_QTY")
                         If Qty = 0 Then Continue For
-                        Dim Denom As Double = SalesNum(R, "D_DENOM")
+                        Dim Denom As Double = R.Num("D_DENOM")
                         Sl += 1
                         Run(Cn, "insert into counterdet (cd_ctid, cd_sl, cd_des, cd_denom, cd_qty, cd_amt) values (@id, @sl, @des, @denom, @qty, @amt)",
-                            "id", CLng(COUID), "sl", Sl, "des", SalesTxt(R, "D_DES"), "denom", Denom, "qty", Qty, "amt", Qty * Denom)
+                            "id", CLng(COUID), "sl", Sl, "des", R.Text("D_DES"), "denom", Denom, "qty", Qty, "amt", Qty * Denom)
                         Tot += Qty * Denom
                     Next
                     If Run(Cn, "update counters set ct_closed = 1, ct_cldt = @dt, ct_clamt = @tot where ct_id = @id and ct_usr = @usr and ct_closed = 0",
@@ -840,19 +838,6 @@ Partial Public Class DBService
             Ds.Tables.Add(T)
             Return Ds
         End Using
-    End Function
-
-    Private Shared Function SalesTxt(ByVal Row As XmlNode, ByVal Name As String) As String
-        For Each C As XmlNode In Row.ChildNodes
-            If String.Equals(C.LocalName, Name, StringComparison.OrdinalIgnoreCase) Then Return Trim(C.InnerText)
-        Next
-        Return ""
-    End Function
-
-    Private Shared Function SalesNum(ByVal Row As XmlNode, ByVal Name As String) As Double
-        Dim V As Double
-        Double.TryParse(SalesTxt(Row, Name), NumberStyles.Float, CultureInfo.InvariantCulture, V)
-        Return V
     End Function
 
 End Class
