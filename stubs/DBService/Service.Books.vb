@@ -30,14 +30,6 @@ Partial Public Class DBService
         Return Codes.ToArray()
     End Function
 
-    ''' <summary>A date as the client sends it (yyyy-MM-dd or yyyy/MM/dd).</summary>
-    Private Function BookDate(ByVal S As String) As DateTime
-        Dim D As DateTime
-        If DateTime.TryParseExact(Trim(S), New String() {"yyyy-MM-dd", "yyyy/MM/dd", "dd/MM/yyyy", "yyyy-MM-ddTHH:mm:ss"},
-                CultureInfo.InvariantCulture, DateTimeStyles.None, D) Then Return D
-        Return DateTime.Parse(S, CultureInfo.InvariantCulture)
-    End Function
-
     ''' <summary>A balance as the ledgers print it: the amount with Dr (debit) or Cr (credit).</summary>
     Private Function DrCr(ByVal Bal As Double) As String
         If Math.Abs(Bal) < 0.005 Then Return "0.00"
@@ -83,7 +75,7 @@ Partial Public Class DBService
         Dim Where As String = "where a.ac_cod between @cf and @ct and (cast(@bcs as citext[]) is null or l.le_bc = any(cast(@bcs as citext[]))) " &
             "and (@unit = 0 or l.le_bc in (select br_cod from brmas where br_bunit = @unit)) "
         Dim Pars() As Object = {"cf", UCase(Trim(Cf)), "ct", UCase(Trim(If(Trim(Ct) = "", Cf, Ct))), "bcs", Bcs, "unit", Unit,
-            "f", BookDate(FromDt), "t", BookDate(ToDt)}
+            "f", StmDate(FromDt), "t", StmDate(ToDt)}
         Dim Opening As DataSet
         Dim Lines As DataSet
         Using Cn As NpgsqlConnection = Connect(C)
@@ -112,8 +104,8 @@ Partial Public Class DBService
         For Each R As DataRow In Lines.Tables(0).Rows
             If Not Accounts.ContainsKey(R("ac_cod").ToString()) Then Accounts(R("ac_cod").ToString()) = R
         Next
-        Dim F As DateTime = BookDate(FromDt)
-        Dim Tt As DateTime = BookDate(ToDt)
+        Dim F As DateTime = StmDate(FromDt)
+        Dim Tt As DateTime = StmDate(ToDt)
         For Each Cod As String In Accounts.Keys
             Dim A As DataRow = Accounts(Cod)
             Dim Head As String = Trim(A("ac_nm").ToString()) & " " & Trim(A("ac_pl").ToString())
@@ -209,7 +201,7 @@ Partial Public Class DBService
             "from ledger l left join acmas on ac_id = le_acid left join nar on na_vtyp = le_vtyp and na_vn = le_vn " &
             "where le_dt >= @f and le_dt < @t + interval '1 day' and (cast(@bc as text) = '' or le_bc = @bc) and le_cod <> @cash and le_amt <> 0 " &
             "order by le_dt, le_vtyp, le_vn, le_sn",
-            "cash", UCase(Trim(CASHCOD)), "f", BookDate(FromDt), "t", BookDate(ToDt), "bc", UCase(Trim(Brcod)))
+            "cash", UCase(Trim(CASHCOD)), "f", StmDate(FromDt), "t", StmDate(ToDt), "bc", UCase(Trim(Brcod)))
     End Function
 #End Region
 
@@ -250,7 +242,7 @@ Partial Public Class DBService
     Private Function Outstanding(ByVal sConnStr As String, ByVal ToDt As String, ByVal Brcod As String, ByVal COD As String, ByVal ofrom As String,
             ByVal Untyp() As String, ByVal Repcod As String, ByVal Mrep As Integer, ByVal Gcod As String) As DataSet
         Dim Sql As String = String.Format(OutstandingSelect, OutstandingLines)
-        Dim Pars() As Object = {"t", BookDate(ToDt), "untyp", Untyp, "cod", UCase(Trim(COD)), "gc", Trim(Gcod), "bcs", BranchCodes(Brcod),
+        Dim Pars() As Object = {"t", StmDate(ToDt), "untyp", Untyp, "cod", UCase(Trim(COD)), "gc", Trim(Gcod), "bcs", BranchCodes(Brcod),
             "mrep", Mrep, "rep", Trim(Repcod)}
         Dim Ds As DataSet
         Using Cn As NpgsqlConnection = Connect(sConnStr)
@@ -263,7 +255,7 @@ Partial Public Class DBService
         Dim T As DataTable = Ds.Tables(0)
         T.Columns.Add("days", GetType(Integer))
         For Each R As DataRow In T.Rows
-            R("days") = CInt((BookDate(ToDt) - CDate(R("bdate")).Date).TotalDays)
+            R("days") = CInt((StmDate(ToDt) - CDate(R("bdate")).Date).TotalDays)
         Next
         Ds.AcceptChanges()
         Return Ds
@@ -350,7 +342,7 @@ Partial Public Class DBService
             "and (cast(@cod as text) = '' and ac_untyp = 'SD' or ac_cod = @cod) " &
             "and (cast(@bcs as citext[]) is null or le_bc = any(cast(@bcs as citext[]))) " &
             "and le_dt < @t + interval '1 day' and le_chdt >= @t + interval '1 day' order by ac_cod, le_chdt, le_vn",
-            "cod", UCase(Trim(COD)), "bcs", BranchCodes(Brcod), "t", BookDate(ToDt))
+            "cod", UCase(Trim(COD)), "bcs", BranchCodes(Brcod), "t", StmDate(ToDt))
     End Function
 
     ''' <summary>The accounts of type UNTYP (or the account ACCOD) with their mail addresses.</summary>
@@ -373,7 +365,7 @@ Partial Public Class DBService
             "from ledger join acmas on ac_id = le_acid left join col on co_vtyp = le_vtyp and co_vn = le_vn and co_sn = le_sn and co_bno <> 'OAC' " &
             "where ac_untyp = 'SC' and le_tc = '1' and le_vtyp not in " & DiscountTypes & " and le_amt <> 0 and le_dt >= @f and le_dt < @t + interval '1 day' " &
             "and (cast(@bc as text) = '' or le_bc = @bc) order by ac_cod, le_dt, le_vtyp, le_vn, le_sn, co_bdt",
-            "f", BookDate(FromDt), "t", BookDate(ToDt), "bc", UCase(Trim(Brcod)))
+            "f", StmDate(FromDt), "t", StmDate(ToDt), "bc", UCase(Trim(Brcod)))
     End Function
 
     ''' <summary>
@@ -385,7 +377,7 @@ Partial Public Class DBService
             "left join ledger on le_vtyp = co_vtyp and le_vn = co_vn and le_sn = co_sn where co_bno = 'OAC' and ac_untyp = 'SC' " &
             "and (cast(@cod as text) = '' or co_cod = @cod) and (cast(@bc as text) = '' or co_bc = @bc) and co_dt >= @f and co_dt < @t + interval '1 day' " &
             "and co_amt > 0.001 order by co_dt, co_vtyp, co_vn, co_sn",
-            "cod", UCase(Trim(COD)), "bc", UCase(Trim(Brcod)), "f", BookDate(FromDt), "t", BookDate(ToDt))
+            "cod", UCase(Trim(COD)), "bc", UCase(Trim(Brcod)), "f", StmDate(FromDt), "t", StmDate(ToDt))
     End Function
 #End Region
 
@@ -407,7 +399,7 @@ Partial Public Class DBService
             "and (cast(@bc as text) = '' or le_bc = @bc) and le_dt < @t + interval '1 day' " &
             "group by ac_cod, ac_nm, ac_pl, gr_nm) b where abs(balance) > 0.001 " &
             "order by case when @sort = 'C' then ac_cod else ac_nm end, ac_cod",
-            "cum", Cum, "f", BookDate(FromDt), "t", BookDate(ToDt), "cf", UCase(Trim(Cf)), "ct", UCase(Trim(Ct)), "bc", UCase(Trim(Brcod)),
+            "cum", Cum, "f", StmDate(FromDt), "t", StmDate(ToDt), "cf", UCase(Trim(Cf)), "ct", UCase(Trim(Ct)), "bc", UCase(Trim(Brcod)),
             "sort", UCase(Trim(sort)))
     End Function
 
@@ -423,7 +415,7 @@ Partial Public Class DBService
             "order by le_cdt, le_dt, le_vtyp, le_vn, le_sn; " &
             "select coalesce(sum(le_amt * le_trn), 0) as opb from ledger where le_cod = @cod and (cast(@bc as text) = '' or le_bc = @bc) " &
             "and coalesce(le_flg, '') = 'Y' and le_cdt < @f",
-            "cod", UCase(Trim(Cf)), "bc", UCase(Trim(Brcod)), "f", BookDate(FromDt), "t", BookDate(ToDt))
+            "cod", UCase(Trim(Cf)), "bc", UCase(Trim(Brcod)), "f", StmDate(FromDt), "t", StmDate(ToDt))
     End Function
 
     ' The lines of a bank account not cleared as on @t: not flagged 'Y' by the cheque clearing entry
@@ -442,7 +434,7 @@ Partial Public Class DBService
     ''' </summary>
     Public Function GetUncleared(ByVal sConnStr As String, ByVal ToDt As String, ByRef Brcod As String, ByVal Ct As String) As DataSet
         Return GetDataSet(sConnStr, UnclearedLines & "order by a.ac_cod, le_dt, le_vtyp, le_vn",
-            "cod", UCase(Trim(Ct)), "bc", UCase(Trim(Brcod)), "t", BookDate(ToDt))
+            "cod", UCase(Trim(Ct)), "bc", UCase(Trim(Brcod)), "t", StmDate(ToDt))
     End Function
 
     ''' <summary>
@@ -455,7 +447,7 @@ Partial Public Class DBService
             "select coalesce(sum(le_amt * le_trn), 0) as bookbal, " &
             "coalesce(sum(case when coalesce(le_flg, '') = 'Y' and le_cdt < @t + interval '1 day' then le_amt * le_trn end), 0) as bankbal " &
             "from ledger where le_cod = @cod and (cast(@bc as text) = '' or le_bc = @bc) and le_dt < @t + interval '1 day'",
-            "cod", UCase(Trim(Ct)), "bc", UCase(Trim(Brcod)), "t", BookDate(ToDt))
+            "cod", UCase(Trim(Ct)), "bc", UCase(Trim(Brcod)), "t", StmDate(ToDt))
     End Function
 
     ''' <summary>
@@ -468,7 +460,7 @@ Partial Public Class DBService
             "from ledger join acmas on ac_id = le_acid left join nar on na_vtyp = le_vtyp and na_vn = le_vn " &
             "where le_vtyp = @vtyp and le_vn >= @vf and (@vt = 0 or le_vn <= @vt) and le_dt >= @f and le_dt < @t + interval '1 day' " &
             "and (cast(@bc as text) = '' or le_bc = @bc) order by le_dt, le_vn, le_sn",
-            "vtyp", Trim(Vtyp), "vf", Vf, "vt", Vt, "f", BookDate(Dtf), "t", BookDate(Dtt), "bc", UCase(Trim(sBrcod)))
+            "vtyp", Trim(Vtyp), "vf", Vf, "vt", Vt, "f", StmDate(Dtf), "t", StmDate(Dtt), "bc", UCase(Trim(sBrcod)))
     End Function
 
     ''' <summary>
@@ -479,7 +471,7 @@ Partial Public Class DBService
         Return GetDataSet(sConnStr, "select le_dt, le_vtyp, count(distinct le_vn) as nos, sum(case when le_tc = '1' then le_amt else 0 end) as amount " &
             "from ledger where le_dt >= @f and le_dt < @t + interval '1 day' and (cast(@bc as text) = '' or le_bc = @bc) " &
             "and le_vtyp not in " & DiscountTypes & " group by le_dt, le_vtyp order by le_dt, le_vtyp",
-            "f", BookDate(FromDt), "t", BookDate(ToDt), "bc", UCase(Trim(Brcod)))
+            "f", StmDate(FromDt), "t", StmDate(ToDt), "bc", UCase(Trim(Brcod)))
     End Function
 
     ''' <summary>
@@ -506,7 +498,7 @@ Partial Public Class DBService
             "from ledger join acmas on ac_id = le_acid left join col on co_vtyp = le_vtyp and co_vn = le_vn and co_sn = le_sn and co_bno <> 'OAC' " &
             "where ac_untyp = 'SD' and le_tc = '2' and le_vtyp not in " & DiscountTypes & " and le_amt <> 0 and le_dt >= @f and le_dt < @t + interval '1 day' " &
             "and (cast(@bc as text) = '' or le_bc = @bc) order by le_dt, le_vtyp, le_vn, le_sn, co_bdt",
-            "f", BookDate(FromDt), "t", BookDate(ToDt), "bc", UCase(Trim(Brcod)))
+            "f", StmDate(FromDt), "t", StmDate(ToDt), "bc", UCase(Trim(Brcod)))
     End Function
 
     ''' <summary>
@@ -523,7 +515,7 @@ Partial Public Class DBService
             "from ledger join acmas on ac_id = le_acid where (cast(@cod as text) = '' and ac_untyp = 'SD' or ac_cod = @cod) " &
             "and (cast(@bc as text) = '' or le_bc = @bc) and le_dt < @t + interval '1 day' " &
             "group by ac_cod, ac_nm, ac_pl, greatest(le_dt, cast(@f as timestamp))) b order by ac_cod, dt",
-            "f", BookDate(Dtf), "t", BookDate(Dtt), "cod", UCase(Trim(Accod)), "bc", UCase(Trim(sBrcod)))
+            "f", StmDate(Dtf), "t", StmDate(Dtt), "cod", UCase(Trim(Accod)), "bc", UCase(Trim(sBrcod)))
     End Function
 
     ''' <summary>The balance of account Code in each branch: opening before Dtf, debits and credits to ToDt, closing.</summary>
@@ -532,7 +524,7 @@ Partial Public Class DBService
             "coalesce(sum(case when le_dt >= @f and le_tc = '1' then le_amt end), 0) as debit, " &
             "coalesce(sum(case when le_dt >= @f and le_tc = '2' then le_amt end), 0) as credit, coalesce(sum(le_amt * le_trn), 0) as balance " &
             "from ledger join brmas on br_cod = le_bc where le_cod = @cod and le_dt < @t + interval '1 day' group by br_cod, br_nm order by br_cod",
-            "cod", UCase(Trim(Code)), "f", BookDate(Dtf), "t", BookDate(ToDt))
+            "cod", UCase(Trim(Code)), "f", StmDate(Dtf), "t", StmDate(ToDt))
     End Function
 #End Region
 
@@ -586,13 +578,13 @@ Partial Public Class DBService
             LedgerLines &
             "where a.ac_cod = @cod and (cast(@bc as text) = '' or l.le_bc = @bc) and l.le_dt >= @f and l.le_dt < @t + interval '1 day' " &
             "and (@opt <> 0 or l.le_cdt is null or l.le_cdt >= @t + interval '1 day')) b order by le_dt, le_vtyp, le_vn, le_id",
-            "cod", UCase(Trim(Cod)), "bc", UCase(Trim(Brcod)), "f", BookDate(dtf), "t", BookDate(dtt), "opt", Opt)
+            "cod", UCase(Trim(Cod)), "bc", UCase(Trim(Brcod)), "f", StmDate(dtf), "t", StmDate(dtt), "opt", Opt)
     End Function
 
     ''' <summary>Sets (fLG "1") or clears the clearing date DT of ledger line ID, and its cleared flag 'Y' that the pass book reads.</summary>
     Public Function fbUPD_BRSENT(ByVal DT As String, ByVal fLG As String, ByVal ID As Double, ByVal sCons As String, ByVal Wusr As String, ByVal Wpwd As String) As Boolean
         Return Execute(sCons, "update ledger set le_cdt = case when @flg = '1' then cast(@dt as timestamp) end, le_flg = case when @flg = '1' then 'Y' else '' end where le_id = @id",
-            "flg", Trim(fLG), "dt", If(Trim(fLG) = "1", BookDate(DT), Nothing), "id", CLng(ID)) > 0
+            "flg", Trim(fLG), "dt", If(Trim(fLG) = "1", StmDate(DT), Nothing), "id", CLng(ID)) > 0
     End Function
 
     ''' <summary>
@@ -606,7 +598,7 @@ Partial Public Class DBService
             "coalesce(sum(case when not uncl then le_amt * le_trn end), 0) as bankbal " &
             "from (select le_amt, le_trn, le_tc, (le_cdt is null or le_cdt >= @t + interval '1 day') as uncl from ledger " &
             "where le_acid = @acid and (@brid = 0 or le_brid = @brid) and le_dt < @t + interval '1 day') b",
-            "t", BookDate(ToDt), "acid", CLng(acid), "brid", CLng(Brid))
+            "t", StmDate(ToDt), "acid", CLng(acid), "brid", CLng(Brid))
     End Function
 End Class
 End Namespace
