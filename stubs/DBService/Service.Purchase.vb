@@ -852,6 +852,62 @@ Partial Public Class DBService
             "t.br_nm as ""TOBRANCH"", o.oh_id as ""OH_ID"", o.oh_orno as ""OH_ORNO"" from cusordhead o left join brmas f on f.br_cod = o.oh_brcod " &
             "left join brmas t on t.br_cod = o.oh_tobrcod where o.oh_flg <> 'A' and (@br = '' or o.oh_tobrcod = @br) order by o.oh_ordt, o.oh_id", "br", Trim(Brcod))
     End Function
+
+    ''' <summary>
+    ''' The customer order Vn (oh_orno) raised by branch Brcod: one row per line, each with the head
+    ''' (RH_ columns, as ClassReordFn reads them; rh_sucod is Party), the order's id, the line (CO_;
+    ''' co_iqty the quantity to issue) and the product's name, pack and prices.
+    ''' </summary>
+    Private Function CusOrder(ByVal sCons As String, ByVal Vn As Double, ByVal Brcod As String, ByVal Party As String) As DataSet
+        Return GetDataSet(sCons, "select o.oh_orno as rh_vn, o.oh_brcod as rh_bc, o.oh_ordt as rh_dt, " & Party & " as rh_sucod, o.oh_orderno as rh_no, " &
+            "'' as rh_ref, '' as rh_cperson, '' as rh_notes, o.oh_id, d.co_id, d.co_pmcod, p.pm_nm, d.co_un, d.co_qty, d.co_fqty, " &
+            "coalesce(d.co_iqty, d.co_qty) as co_iqty, p.pm_srt, p.pm_mrp, p.pm_tps, p.pm_un, p.pm_inv, p.pm_nrt from cusordhead o " &
+            "join cusorddet d on d.co_ohid = o.oh_id left join promas p on p.pm_cod = d.co_pmcod where o.oh_orno = @vn and o.oh_brcod = @br " &
+            "order by d.co_sno, d.co_id", "vn", CInt(Vn), "br", Trim(Brcod))
+    End Function
+
+    ''' <summary>The customer order DVn of branch BRCOD as Branch Request opens it: rh_sucod the branch it is raised on.</summary>
+    Public Function fvGetreord(ByVal sCons As String, ByVal BRCOD As String, ByVal DVn As String, ByVal Wusr As String, ByVal Wpwd As String) As DataSet
+        Return CusOrder(sCons, Val(DVn), BRCOD, "o.oh_tobrcod")
+    End Function
+
+    ''' <summary>The customer order Orderno of branch sBrcod as Billing takes it into a bill: rh_sucod the party billed, who raised it.</summary>
+    Public Function fvGetCUSORDERHeadforbilling(ByVal sCons As String, ByVal Orderno As Double, ByVal sBrcod As String, ByVal Wusr As String, ByVal Wpwd As String) As DataSet
+        Return CusOrder(sCons, Orderno, sBrcod, "o.oh_brcod")
+    End Function
+
+    ''' <summary>
+    ''' Approves the pending customer order of Ts (a ClassReord: Trhbc the branch that raised it,
+    ''' Trhvn its voucher): each line of Orddet (CO_IDD) gets the quantity approved (CO_AQTY) to
+    ''' issue, and the order is marked approved. Returns "1", or "" when no such order is pending.
+    ''' </summary>
+    Public Function fbAPPROVECUSORDER(ByVal Ts As String, ByVal sCons As String, ByVal Orddet As String, ByVal Usr As String, ByVal wusr As String, ByVal wpwd As String) As String
+        Dim X As New XmlData(Ts)
+        Using Cn As NpgsqlConnection = Connect(sCons)
+            Using Tx As NpgsqlTransaction = Cn.BeginTransaction()
+                Dim Id As Object = Scalar(Cn, "select oh_id from cusordhead where oh_brcod = @br and oh_orno = @vn and oh_flg <> 'A'", "br", Trim(X.Text("Trhbc")), "vn", X.Int("Trhvn"))
+                If Id Is Nothing Then Return ""
+                For Each R As XmlData In TableRows(Orddet)
+                    Run(Cn, "update cusorddet set co_iqty = @q where co_id = @id and co_ohid = @oh", "q", R.Num("CO_AQTY"), "id", R.Int("CO_IDD"), "oh", Id)
+                Next
+                Run(Cn, "update cusordhead set oh_flg = 'A' where oh_id = @oh", "oh", Id)
+                Tx.Commit()
+            End Using
+        End Using
+        Return "1"
+    End Function
+
+    ''' <summary>Deletes branch CODE's pending customer order ORDERNO with its lines; False when there is none.</summary>
+    Public Function fBDeleteCUSORDER(ByVal sCons As String, ByVal ORDERNO As String, ByVal CODE As String, ByVal WSNAME As String, ByVal WSPWD As String) As Boolean
+        Using Cn As NpgsqlConnection = Connect(sCons)
+            Using Tx As NpgsqlTransaction = Cn.BeginTransaction()
+                Run(Cn, "delete from cusorddet where co_ohid in (select oh_id from cusordhead where oh_orderno = @no and oh_brcod = @br and oh_flg <> 'A')", "no", Trim(ORDERNO), "br", Trim(CODE))
+                If Run(Cn, "delete from cusordhead where oh_orderno = @no and oh_brcod = @br and oh_flg <> 'A'", "no", Trim(ORDERNO), "br", Trim(CODE)) = 0 Then Return False
+                Tx.Commit()
+            End Using
+        End Using
+        Return True
+    End Function
 #End Region
 #Region "GRN cancel"
     ''' <summary>The branch's posted GRN DVn (not cancelled): its head with the supplier's name (su_nm).</summary>

@@ -221,22 +221,100 @@ Public Class PurchaseJobTests
                End Sub)
     End Sub
 
+    ''' <summary>Makes the pending customer order no (voucher vn) of 2 soaps raised by HO on HO.</summary>
+    Private Shared Sub CusOrder(no As String, vn As Integer)
+        Seed()
+        Dim Srv As New DBService.DBService With {.Url = m_URL}
+        For Each s In {"insert into cusordhead (oh_orno, oh_orderno, oh_brcod, oh_tobrcod, oh_ordt) values (" & vn & ", '" & no & "', 'HO', 'HO', '2026-11-06')",
+                       "insert into cusorddet (co_ohid, co_sno, co_pmcod, co_un, co_qty, co_fqty) select oh_id, 1, 'PS2P1', 1, 2, 0 from cusordhead where oh_orderno = '" & no & "'"}
+            Assert.True(Srv.fbUPDAquery(m_Constring, s, "", ""), s)
+        Next
+    End Sub
+
+    ''' <summary>Opens Branch Request through its menu handler, as Mainform has it.</summary>
+    Private Shared Function Request(m As Mainform) As DownloadOrder
+        Handler(m, "BranchRequestToolStripMenuItem_Click", m, EventArgs.Empty)
+        Ui.Until(Function() Ui.Open(Of DownloadOrder)() IsNot Nothing)
+        Return Ui.Open(Of DownloadOrder)()
+    End Function
+
+    Private Shared Sub Pick(g As DataGridView, no As String)
+        g.CurrentCell = g.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("OrderNo").Value) = no).Cells("OrderNo")
+    End Sub
+
     <Fact>
-    Public Sub Branch_request_lists_the_customer_orders_pending()
+    Public Sub Branch_request_opens_a_pending_customer_order_and_approves_it_with_the_quantity_given()
         Ui.Run(Sub()
                    Dim m = Admin()
-                   Dim Srv As New DBService.DBService With {.Url = m_URL}
-                   Dim s = "insert into cusordhead (oh_orno, oh_orderno, oh_brcod, oh_tobrcod, oh_ordt) select 9301, 'PS2-ORD', 'HO', 'HO', '2026-11-06' where not exists (select 1 from cusordhead where oh_orderno = 'PS2-ORD')"
-                   Assert.True(Srv.fbUPDAquery(m_Constring, s, "", ""), s)
-                   ' Branch Request's menu handler, as Mainform has it.
-                   Handler(m, "BranchRequestToolStripMenuItem_Click", m, EventArgs.Empty)
-                   Ui.Until(Function() Ui.Open(Of DownloadOrder)() IsNot Nothing)
-                   Dim f = Ui.Open(Of DownloadOrder)()
+                   CusOrder("PS2-ORD", 9301)
+                   Dim f = Request(m)
                    Dim r = CType(f.DgvPend.DataSource, DataTable).Select("OrderNo = 'PS2-ORD'").Single()
                    Assert.Equal("06/11/2026", CStr(r("Date")))
-                   Assert.Equal("9301", CStr(r("vouno")))
                    Assert.Equal(Scalar("select br_nm from brmas where br_cod = 'HO'"), CStr(r("Branch")))
+                   Pick(f.DgvPend, "PS2-ORD")
+                   Handler(f, "DgvPend_CellDoubleClick", f.DgvPend, Nothing)
+                   Dim line = CType(f.DgvItem.DataSource, DataTable).Rows.Cast(Of DataRow)().Single()
+                   Assert.Equal("PS2 SOAP", CStr(line("PM_NM")))
+                   Assert.Equal("2", CStr(line("CO_AQTY")))
+                   line("CO_AQTY") = "5"
+                   Ui.AnswerYes = True
+                   Try
+                       f.BtnSave.PerformClick()
+                   Finally
+                       Ui.AnswerYes = False
+                   End Try
+                   Assert.Equal("A", Scalar("select oh_flg from cusordhead where oh_orderno = 'PS2-ORD'"))
+                   Assert.Equal("5", Scalar("select co_iqty from cusorddet where co_ohid = (select oh_id from cusordhead where oh_orderno = 'PS2-ORD')"))
+                   Assert.Empty(CType(f.DgvPend.DataSource, DataTable).Select("OrderNo = 'PS2-ORD'"))
                    f.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Branch_request_deletes_a_pending_customer_order_with_its_lines()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   CusOrder("PS2-DEL", 9302)
+                   Dim id = Scalar("select oh_id from cusordhead where oh_orderno = 'PS2-DEL'")
+                   Dim f = Request(m)
+                   Pick(f.DgvPend, "PS2-DEL")
+                   Ui.AnswerYes = True
+                   Try
+                       Handler(f, "DgvPend_KeyDown", f.DgvPend, New KeyEventArgs(Keys.Delete))
+                   Finally
+                       Ui.AnswerYes = False
+                   End Try
+                   Assert.Equal("0", Scalar("select count(*) from cusordhead where oh_orderno = 'PS2-DEL'"))
+                   Assert.Equal("0", Scalar("select count(*) from cusorddet where co_ohid = " & id))
+                   Assert.Empty(CType(f.DgvPend.DataSource, DataTable).Select("OrderNo = 'PS2-DEL'"))
+                   f.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Billing_takes_a_pending_customer_order_into_the_bill_and_saves_it_with_the_order()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   CusOrder("PS2-BIL", 9303)
+                   m.BillingToolStripMenuItem.PerformClick()
+                   Dim b = m.MdiChildren.OfType(Of Billing)().Last()
+                   b.CmdCust.PerformClick()
+                   Pick(b.DgvPend, "PS2-BIL")
+                   Handler(b, "DgvPend_CellDoubleClick", b.DgvPend, Nothing)
+                   Assert.Equal("PS2P1", b.KtFlex1.TextMatrix(1, 1))
+                   Assert.Equal("2", b.KtFlex1.TextMatrix(1, 3))
+                   Assert.Equal("PS2-BIL", b.txtorderno.Text)
+                   Assert.Equal(20.0, Val(b.LblNet.Text))
+                   b.TxtRc.Text = "R01"
+                   b.ChkPrint.Checked = False
+                   Ui.CloseModalForms = True
+                   Try
+                       b.BtnPrint.PerformClick()
+                   Finally
+                       Ui.CloseModalForms = False
+                   End Try
+                   Assert.Equal(Scalar("select oh_id from cusordhead where oh_orderno = 'PS2-BIL'"), Scalar("select sh_ohid from salhead where sh_ordno = 'PS2-BIL'"))
+                   CloseAll()
                End Sub)
     End Sub
 

@@ -1466,7 +1466,7 @@ Nxtd:
         With DgvPend.Columns
             .Item("Branch").Width = 200
             .Item("Supplier").Width = 200
-            .Item("id").Visible = False
+            .Item("Id").Visible = False
             .Item("vouno").Visible = False
         End With
         DgvPend.Focus()

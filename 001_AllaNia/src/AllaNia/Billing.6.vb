@@ -244,22 +244,27 @@ Partial Public Class Billing
         FraPending.Visible = False
         Dim M As Integer
         M = 0
-        If Len(Trim(RnullS(DgvPend.Rows(DgvPend.CurrentRow.Index).Cells("OrderNO").Value))) <> 0 Then
+        If Len(Trim(RnullS(DgvPend.Rows(DgvPend.CurrentRow.Index).Cells("OrderNo").Value))) <> 0 Then
             FraPending.Visible = False
 
             ' Dt is reloaded only when the selected row has an order number. Otherwise the rows
             ' already in Dt are added again.
-            RctDataFn.Getreordforbilling(rnull(DgvPend.Rows(DgvPend.CurrentRow.Index).Cells("VOUNO").Value),
-                                  Trim(RnullS(DgvPend.Rows(DgvPend.CurrentRow.Index).Cells("CODE").Value)), RctData, Dt)
+            RctDataFn.Getreordforbilling(rnull(DgvPend.Rows(DgvPend.CurrentRow.Index).Cells("vouno").Value),
+                                  Trim(RnullS(DgvPend.Rows(DgvPend.CurrentRow.Index).Cells("Code").Value)), RctData, Dt)
         End If
 
         For Each m_POrdData As DataRow In Dt.Rows
             M = M + 1
-            ' Values go in by position in SpDt's column order. M numbers the lines from 1 on every
+            ' Values go in by position in the bill grid's columns (pack 4, free 5, rate 6, MRP 7,
+            ' discount 8, tax 9), as the DataLoader fills them. M numbers the lines from 1 on every
             ' load.
-            SpDt.Rows.Add(M, RnullS(m_POrdData.Item("co_pmcod")), RnullS(m_POrdData.Item("PM_NM")), rnull(m_POrdData.Item("co_IQTY")), rnull(m_POrdData.Item("CO_FQTY")), rnull(m_POrdData.Item("PM_SRT")), _
-            rnull(m_POrdData.Item("PM_MRP")), 0, rnull(m_POrdData.Item("PM_TPS")), 0, rnull(m_POrdData.Item("PM_UN")), 0,
-            rnull(m_POrdData.Item("PM_INV")), 0, 0, "", rnull(m_POrdData.Item("PM_NRT")), "", RnullS(m_POrdData.Item("CO_PMCOD")), 0, 0)
+            Dim V() As Object = {M, RnullS(m_POrdData.Item("co_pmcod")), RnullS(m_POrdData.Item("PM_NM")), rnull(m_POrdData.Item("co_IQTY")), rnull(m_POrdData.Item("PM_UN")), rnull(m_POrdData.Item("CO_FQTY")), _
+            rnull(m_POrdData.Item("PM_SRT")), rnull(m_POrdData.Item("PM_MRP")), 0, rnull(m_POrdData.Item("PM_TPS")), 0, 0,
+            rnull(m_POrdData.Item("PM_INV")), 0, 0, "", rnull(m_POrdData.Item("PM_NRT")), "", RnullS(m_POrdData.Item("CO_PMCOD")), 0, 0}
+            For C As Integer = 0 To V.Length - 1
+                KtFlex1.TextMatrix(KtFlex1.Rows - 1, C) = CStr(V(C))
+            Next
+            KtFlex1.Rows = KtFlex1.Rows + 1
         Next
 
         TxtCrCode.Text = RctData.Trhsucod

@@ -142,6 +142,7 @@ Public Class ClassReordFn
             ds = Srv.fvGetCUSORDERHeadforbilling(m_Constring, Vno, Brcod, "SERVICE_USER", "SERVICE_PASSWORD")
             If ds.Tables(0).Rows.Count > 0 Then
                 FillHead(ds.Tables(0).Rows(0), Rctdata)
+                Rctdata.TrhOhid = rnull(ds.Tables(0).Rows(0)("oh_id"))
                 Rctdata.TrhExists = True
             Else
                 Rctdata.TrhExists = False

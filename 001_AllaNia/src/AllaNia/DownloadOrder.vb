@@ -182,8 +182,7 @@ Public Class DownloadOrder
             .Item("PM_NM").Width = 310
             .Item("PM_NM").HeaderText = "Description"
             .Item("PM_NM").ReadOnly = True
-            ' The name lookup ignores case, so "PM_nm" finds PM_NM.
-            .Item("PM_nm").DisplayIndex = 2
+            .Item("PM_NM").DisplayIndex = 2
 
             .Item("CO_UN").Width = 55
             .Item("CO_UN").HeaderText = "PACK"
@@ -674,11 +673,11 @@ Public Class DownloadOrder
             If MsgBox("Delete Row", MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2) = 6 Then
                 ' A row with a blank order number is left alone even after the user confirms the
                 ' delete.
-                If Trim(RnullS(DgvPend.Rows.Item(DgvPend.CurrentRow.Index).Cells("Orderno").Value)) <> "" Then
+                If Trim(RnullS(DgvPend.Rows.Item(DgvPend.CurrentRow.Index).Cells("OrderNo").Value)) <> "" Then
 
                     ' The request is deleted by branch code and order number, and the list is then
                     ' reloaded from the service.
-                    RctdataFn.DELETECusorder(RnullS(DgvPend.Rows.Item(DgvPend.CurrentRow.Index).Cells("code").Value), RnullS(DgvPend.Rows.Item(DgvPend.CurrentRow.Index).Cells("Orderno").Value))
+                    RctdataFn.DELETECusorder(RnullS(DgvPend.Rows.Item(DgvPend.CurrentRow.Index).Cells("Code").Value), RnullS(DgvPend.Rows.Item(DgvPend.CurrentRow.Index).Cells("OrderNo").Value))
 
                     Get_Pending()
                 Else
