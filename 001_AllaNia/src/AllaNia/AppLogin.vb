@@ -15,6 +15,10 @@ Public Class AppLogin
     End Sub
 
     Private Sub AppLogin_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' The message texts (m_Msg*) are set for the language; the program's settings name none, so
+        ' it is English.
+        m_Language = "E"
+        M_Transalator(Me)
         Me.DbService1.Url = m_URL
         LblFirm.Text = m_sFirm
         LblPeriod.Text = m_sPeriod

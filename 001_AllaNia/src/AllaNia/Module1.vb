@@ -933,7 +933,7 @@ L0:
     End Function
     Public Sub Centre(ByRef fname As Form)
     End Sub
-    Public Function TransformN(ByVal Amt As Object, ByVal Ln As Integer, Optional ByVal Dec As Integer = 0, Optional ByVal Zero As Boolean = True, Optional ByVal Co As String = "") As String
+    Public Function TransformN(ByVal Amt As Object, ByVal Ln As Integer, Optional ByVal Dec As Integer = 0, Optional ByVal Zero As Boolean = False, Optional ByVal Co As String = "") As String
 
         Dim Ps As String
         Dim m_TranVal As String

@@ -114,14 +114,12 @@ Partial Public Class Settings
         If SYdata.SkipafterGrou = True Then CmbSkipafterGrou.SelectedIndex = 1 Else CmbSkipafterGrou.SelectedIndex = 0
         If SYdata.SkipafterAc = True Then CmbSkipafterAC.SelectedIndex = 1 Else CmbSkipafterAC.SelectedIndex = 0
         If SYdata.LineSpace = "1" Then cmbBackdt.SelectedIndex = 1 Else cmbBackdt.SelectedIndex = 0
-        ' The stored text "No" selects index 1. Anything else, including "Yes" or blank, selects
-        ' index 0.
-        If SYdata.VouRef = "No" Then CmbVouRef.SelectedIndex = 1 Else CmbVouRef.SelectedIndex = 0
-        ' In these combos index 0 stands for True, the reverse of the discount, free and
-        ' multi-voucher combos above. Anything that reads them back must use the same mapping.
-        If SYdata.SalesSummary = True Then CmbSalesSummary.SelectedIndex = 0 Else CmbSalesSummary.SelectedIndex = 1
+        ' These combos list "No", "Yes": a stored 1 (VouRef "Yes", True) selects "Yes", as the save
+        ' stores "Yes" as 1.
+        If SYdata.VouRef = "No" Then CmbVouRef.SelectedIndex = 0 Else CmbVouRef.SelectedIndex = 1
+        If SYdata.SalesSummary = True Then CmbSalesSummary.SelectedIndex = 1 Else CmbSalesSummary.SelectedIndex = 0
         CmbCollectionsummary.SelectedIndex = CInt(rnull(SYdata.Collectionsummary))
-        If SYdata.Collectionsummary = True Then CmbCollectionsummary.SelectedIndex = 0 Else CmbCollectionsummary.SelectedIndex = 1
+        If SYdata.Collectionsummary = True Then CmbCollectionsummary.SelectedIndex = 1 Else CmbCollectionsummary.SelectedIndex = 0
         ' Each date must lie within the picker's MinDate..MaxDate, or setting Value throws
         ' ArgumentOutOfRangeException.
         DtpAcEndDate.Value = SYdata.AcEndDate
