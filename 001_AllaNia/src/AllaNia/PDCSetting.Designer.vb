@@ -190,6 +190,7 @@ Partial Class PDCSetting
         'CmdExit
         '
         Me.CmdExit.BackColor = System.Drawing.Color.SlateGray
+        Me.CmdExit.CausesValidation = False
         Me.CmdExit.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.CmdExit.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.CmdExit.ForeColor = System.Drawing.Color.White

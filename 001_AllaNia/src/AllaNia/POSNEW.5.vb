@@ -235,21 +235,21 @@ Partial Public Class POSNEW
 
         ' Validation is skipped when focus moves to a button, keypad key or open panel. This lets
         ' those controls be used without a lookup or a cancelled focus change.
-        If PanelEDIT.Visible = True Or BtnCashdraw.Focused Then Exit Sub
-        If TxtRc.Focused Then Exit Sub
-        If BtnFav1.Focused Or BtnFav2.Focused Or Btnfav3.Focused Or Btnfav4.Focused Or BtnFav5.Focused Or BtnRight.Focused Then Exit Sub
+        If PanelEDIT.Visible = True Or ActiveControl Is BtnCashdraw Then Exit Sub
+        If ActiveControl Is TxtRc Then Exit Sub
+        If ActiveControl Is BtnFav1 Or ActiveControl Is BtnFav2 Or ActiveControl Is Btnfav3 Or ActiveControl Is Btnfav4 Or ActiveControl Is BtnFav5 Or ActiveControl Is BtnRight Then Exit Sub
         If PnlSub2.Visible = True Then Exit Sub
 
-        If BtnCashDisc.Focused Or BtnClose.Focused Or BtnCheckOffer.Focused Or TxtMobile.Focused Or BtnLeft.Focused Then Exit Sub
-        If CmdOk.Focused Or CmdPoint.Focused _
-    Or Cmd0.Focused Or Cmd00.Focused Or cmd1.Focused Or Cmd2.Focused Or Cmd3.Focused Or cmd4.Focused _
-    Or Cmd5.Focused Or Cmd6.Focused Or Cmd7.Focused Or cmd8.Focused Or cmd9.Focused _
-    Or CmdClear.Focused Then Exit Sub
+        If ActiveControl Is BtnCashDisc Or ActiveControl Is BtnClose Or ActiveControl Is BtnCheckOffer Or ActiveControl Is TxtMobile Or ActiveControl Is BtnLeft Then Exit Sub
+        If ActiveControl Is CmdOk Or ActiveControl Is CmdPoint _
+    Or ActiveControl Is Cmd0 Or ActiveControl Is Cmd00 Or ActiveControl Is cmd1 Or ActiveControl Is Cmd2 Or ActiveControl Is Cmd3 Or ActiveControl Is cmd4 _
+    Or ActiveControl Is Cmd5 Or ActiveControl Is Cmd6 Or ActiveControl Is Cmd7 Or ActiveControl Is cmd8 Or ActiveControl Is cmd9 _
+    Or ActiveControl Is CmdClear Then Exit Sub
 
         Dim cPmProperty, cPmManDt, nQty As String
         Dim dt As New DataTable
 
-        If AltCash.Visible = True Or BtnHd.Focused Or TxtSrpaycardno.Focused Or CmdSrpay.Focused Or CmdSrpay.Focused Or TxtCrCode.Focused Or CmdCust.Focused Or BtnUpdate.Focused Or BtnSave.Focused Or BtnCancel.Focused Or BtnCopy.Focused Or DgvItem.Focused Or BtnPayCash.Focused Or BtnPayCard.Focused Or BtnPayOther.Focused Or GrpCancel.Visible = True Then Exit Sub
+        If AltCash.Visible = True Or ActiveControl Is BtnHd Or ActiveControl Is TxtSrpaycardno Or ActiveControl Is CmdSrpay Or ActiveControl Is CmdSrpay Or ActiveControl Is TxtCrCode Or ActiveControl Is CmdCust Or ActiveControl Is BtnUpdate Or ActiveControl Is BtnSave Or ActiveControl Is BtnCancel Or ActiveControl Is BtnCopy Or ActiveControl Is DgvItem Or ActiveControl Is BtnPayCash Or ActiveControl Is BtnPayCard Or ActiveControl Is BtnPayOther Or GrpCancel.Visible = True Then Exit Sub
 
 
         ' An empty code keeps focus in the code box.

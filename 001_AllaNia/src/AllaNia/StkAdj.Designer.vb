@@ -184,6 +184,7 @@ Partial Class StkAdj
         '
         Me.cmdSave.BackColor = System.Drawing.Color.SteelBlue
         Me.cmdSave.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.cmdSave.CausesValidation = False
         Me.cmdSave.FlatAppearance.BorderColor = System.Drawing.Color.Red
         Me.cmdSave.Font = New System.Drawing.Font("Calibri", 12.0!, CType((System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Italic), System.Drawing.FontStyle), System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.cmdSave.ForeColor = System.Drawing.Color.White
@@ -225,6 +226,7 @@ Partial Class StkAdj
         '
         Me.CmdUpdate.BackColor = System.Drawing.Color.SteelBlue
         Me.CmdUpdate.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.CmdUpdate.CausesValidation = False
         Me.CmdUpdate.FlatAppearance.BorderColor = System.Drawing.Color.Red
         Me.CmdUpdate.Font = New System.Drawing.Font("Calibri", 12.0!, CType((System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Italic), System.Drawing.FontStyle), System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.CmdUpdate.ForeColor = System.Drawing.Color.White
