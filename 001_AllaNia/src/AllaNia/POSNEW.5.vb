@@ -234,7 +234,9 @@ Partial Public Class POSNEW
 
 
         ' Validation is skipped when focus moves to a button, keypad key or open panel. This lets
-        ' those controls be used without a lookup or a cancelled focus change.
+        ' those controls be used without a lookup or a cancelled focus change. Mono validates before
+        ' the control the mouse chose has the focus, so that control is known as the ActiveControl
+        ' being set; the grid, where Tab goes next, is let through only once it holds the focus.
         If PanelEDIT.Visible = True Or ActiveControl Is BtnCashdraw Then Exit Sub
         If ActiveControl Is TxtRc Then Exit Sub
         If ActiveControl Is BtnFav1 Or ActiveControl Is BtnFav2 Or ActiveControl Is Btnfav3 Or ActiveControl Is Btnfav4 Or ActiveControl Is BtnFav5 Or ActiveControl Is BtnRight Then Exit Sub
@@ -249,7 +251,7 @@ Partial Public Class POSNEW
         Dim cPmProperty, cPmManDt, nQty As String
         Dim dt As New DataTable
 
-        If AltCash.Visible = True Or ActiveControl Is BtnHd Or ActiveControl Is TxtSrpaycardno Or ActiveControl Is CmdSrpay Or ActiveControl Is CmdSrpay Or ActiveControl Is TxtCrCode Or ActiveControl Is CmdCust Or ActiveControl Is BtnUpdate Or ActiveControl Is BtnSave Or ActiveControl Is BtnCancel Or ActiveControl Is BtnCopy Or ActiveControl Is DgvItem Or ActiveControl Is BtnPayCash Or ActiveControl Is BtnPayCard Or ActiveControl Is BtnPayOther Or GrpCancel.Visible = True Then Exit Sub
+        If AltCash.Visible = True Or ActiveControl Is BtnHd Or ActiveControl Is TxtSrpaycardno Or ActiveControl Is CmdSrpay Or ActiveControl Is CmdSrpay Or ActiveControl Is TxtCrCode Or ActiveControl Is CmdCust Or ActiveControl Is BtnUpdate Or ActiveControl Is BtnSave Or ActiveControl Is BtnCancel Or ActiveControl Is BtnCopy Or DgvItem.Focused Or ActiveControl Is BtnPayCash Or ActiveControl Is BtnPayCard Or ActiveControl Is BtnPayOther Or GrpCancel.Visible = True Then Exit Sub
 
 
         ' An empty code keeps focus in the code box.
