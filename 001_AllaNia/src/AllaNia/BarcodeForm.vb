@@ -14,6 +14,8 @@ Public Class BarcodeForm
     Dim Dt As DataTable
     Dim oWrite As System.IO.StreamWriter
     Dim M_Dt As New DataTable
+    ' The code whose layout the grid holds.
+    Dim LoadedCode As String
 
     ''' <summary>
     ''' Validation is turned off first so txtcode's Validating, which reloads the layout, does not
@@ -45,12 +47,12 @@ Public Class BarcodeForm
         Cmbfields.SelectedIndex = 0
     End Sub
 
-    Private Sub BtnSearch_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub BtnSearch_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnSearch.Click
         Call m_srchpromas(txtcode, "")
         txtcode.Focus()
     End Sub
 
-    Private Sub txtcode_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtcode_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtcode.KeyDown
         If e.KeyCode = Keys.F3 Then Call m_srchpromas(txtcode, "") : txtcode.Focus() : Exit Sub
     End Sub
 
@@ -63,8 +65,12 @@ Public Class BarcodeForm
     ''' </summary>
     Private Sub txtcode_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtcode.Validating
         If Me.ActiveControl.Name = "BtnBarclose" Or Me.ActiveControl.Name = "OptGrn" Or Me.ActiveControl.Name = "OptMas" Then Exit Sub
+        ' Under Mono the end of each edit in the grid passes the focus through this box on its way
+        ' back to the grid: the layout of the code already loaded is not read again over the edits.
+        If LoadedCode IsNot Nothing AndAlso LoadedCode = txtcode.Text Then Exit Sub
         Call BarcodedataFn.GetBarcodeFORM(txtcode.Text, Dt)
         Call Print_Barcode()
+        LoadedCode = txtcode.Text
     End Sub
 
     ''' <summary>
@@ -253,6 +259,9 @@ Public Class BarcodeForm
     ''' and up take the chosen field placeholder.
     ''' </summary>
     Private Sub DgBarcode_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DgBarcode.CellDoubleClick
+        ' Under Mono the second click on the current cell opens its edit, whose end would write the
+        ' old text back over the value set here: the edit ends first.
+        DgBarcode.EndEdit()
         If e.ColumnIndex = 0 Then
             DgBarcode.Rows(DgBarcode.CurrentRow.Index).Cells("Status").Value = CmbStatus.Text
         ElseIf e.ColumnIndex > 1 Then

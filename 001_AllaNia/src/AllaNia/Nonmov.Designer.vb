@@ -366,7 +366,7 @@ Partial Class Nonmov
         DataGridViewCellStyle185.Font = New System.Drawing.Font("Calibri", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         DataGridViewCellStyle185.ForeColor = System.Drawing.Color.Black
         Me.RptView.RowsDefaultCellStyle = DataGridViewCellStyle185
-        Me.RptView.RowTemplate.Height = 18
+        Me.RptView.RowTemplate.Height = 24
         Me.RptView.Size = New System.Drawing.Size(1129, 87)
         Me.RptView.TabIndex = 100
         '
