@@ -43,7 +43,8 @@ Public Class MasterTests
                        Dim before = Ui.Messages.Count
                        f.CmdSave.PerformClick()
                        Ui.Until(Function() Ui.Messages.Count > before)
-                       Assert.Equal(m_MsgCannotSave, Ui.LastMessage())
+                       ' The message text that the login sets (M_Transalator).
+                       Assert.Equal("Invalid entry. Cannot Save", Ui.LastMessage())
                        Assert.Equal(0, Rows("select rm_cod from repmas where rm_cod = 'T14X'").Count)
                    Finally
                        CloseAll()

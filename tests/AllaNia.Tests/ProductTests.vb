@@ -8,6 +8,25 @@ Public Class ProductTests
         Assert.True(Srv.fbUPDAquery(If(cons, m_Constring), sql, "QUERY_USER", "QUERY_PASSWORD"), sql)
     End Sub
 
+    ''' <summary>A left click (two when twice) at (x, y) of c as the window receives it from the
+    ''' mouse, the pointer moved there first: the focus moves to c on the button's way down, which
+    ''' runs the Validating of the box it leaves, and Mono clicks only when that let it go.</summary>
+    Private Shared Sub Click(c As Control, Optional x As Integer = 5, Optional y As Integer = 5, Optional twice As Boolean = False)
+        Cursor.Position = c.PointToScreen(New Point(x, y))
+        For Each msg In If(twice, {&H201, &H202, &H203, &H202}, {&H201, &H202})
+            Dim m = Message.Create(c.Handle, msg, New IntPtr(If(msg = &H202, 0, 1)), New IntPtr((y << 16) Or x))
+            c.WindowTarget.OnMessage(m)
+        Next
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>A key pressed in c as the message loop hands it on: dialog keys (Tab) first.</summary>
+    Private Shared Sub Key(c As Control, k As Keys)
+        Dim m = Message.Create(c.Handle, &H100, New IntPtr(k), IntPtr.Zero)
+        If Not c.PreProcessMessage(m) Then c.WindowTarget.OnMessage(m)
+        Application.DoEvents()
+    End Sub
+
     <Fact>
     Public Sub A_company_is_saved_and_kept_while_a_product_names_it()
         Ui.Run(Sub()
@@ -226,6 +245,71 @@ Public Class ProductTests
                        Assert.Equal("[Bar Code]", Trim(r(0)("b_f1")))
                        Assert.Equal(2, CInt(r(1)("b_col")))
                        Assert.Equal("[Rate]", Trim(r(1)("b_f2")))
+                   Finally
+                       CloseAll()
+                   End Try
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub A_barcode_layout_made_in_its_grid_is_saved_with_two_fields()
+        Ui.Run(Sub()
+                   Dim m = Ui.Login("ADMIN", "admin")
+                   Try
+                       Dim f = OpenFrom(Of BarcodeForm)(m.BarcodeFormatToolStripMenuItem)
+                       f.txtcode.Select()
+                       f.txtcode.Text = "T39L"
+                       Key(f.txtcode, Keys.Tab)
+                       Dim g = f.DgBarcode
+                       Dim At = Sub(col As Integer, twice As Boolean)
+                                    Dim r = g.GetCellDisplayRectangle(col, 0, False)
+                                    Click(g, r.X + 5, r.Y + 5, twice)
+                                End Sub
+                       ' Status by a double-click, Col typed and left with Tab, two fields by double-clicks.
+                       At(0, True)
+                       At(1, False)
+                       g.BeginEdit(True)
+                       g.EditingControl.Text = "1"
+                       Key(g.EditingControl, Keys.Tab)
+                       At(2, True)
+                       f.Cmbfields.SelectedIndex = 4
+                       At(3, True)
+                       Click(f.BtnPrint)
+                       Dim r0 = Rows("select b_status, b_f1, b_f2 from barcodeform where b_cod = 'T39L' and b_col = 1")
+                       Assert.Equal(1, r0.Count)
+                       Assert.Equal("Header", Trim(r0(0)("b_status")))
+                       Assert.Equal("[Bar Code]", Trim(r0(0)("b_f1")))
+                       Assert.Equal("[Rate]", Trim(r0(0)("b_f2")))
+                   Finally
+                       CloseAll()
+                   End Try
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub A_stock_adjustment_is_saved_by_a_click_on_Update_with_the_code_box_empty()
+        Ui.Run(Sub()
+                   Dim m = Ui.Login("ADMIN", "admin")
+                   Try
+                       Exec("insert into promas (pm_cod, pm_nm, pm_srt) values ('T39SA', 'T39 ADJUSTED ITEM', 10)")
+                       Exec("insert into stomas (st_cod, st_pmid, st_brcod, st_bn, st_qty, st_srt) select pm_cod, pm_id, 'HO', 'B39', 3, 10 from promas where pm_cod = 'T39SA'")
+                       Dim f = OpenFrom(Of StkAdj)(m.StockAdjustmentToolStripMenuItem)
+                       f.TxtPc.Select()
+                       f.TxtPc.Text = "T39SA"
+                       Key(f.TxtPc, Keys.Tab)
+                       f.TxtAqty.Text = "2"
+                       Click(f.BtnIadd)
+                       f.Liststock.Items(0).Focused = True
+                       Key(f.Liststock, Keys.Enter)
+                       ' The line is in the grid, and the emptied code box has the focus.
+                       Assert.Equal("", f.TxtPc.Text)
+                       Ui.CloseModalForms = True
+                       Try
+                           Click(f.CmdUpdate)
+                       Finally
+                           Ui.CloseModalForms = False
+                       End Try
+                       Assert.Equal(5.0, CDbl(Scalar("select st_qty from stomas where st_cod = 'T39SA' and st_brcod = 'HO'")))
                    Finally
                        CloseAll()
                    End Try

@@ -61,6 +61,35 @@ Public Class SalesJobTests
                    Close()
                End Sub)
     End Sub
+    <Fact>
+    Public Sub A_POS_bill_of_a_product_whose_MRP_is_0_is_saved()
+        Ui.Run(Sub()
+                   Dim m = T2.Admin()
+                   Product("S2M0", 12, 10)
+                   Dim Srv As New DBService.DBService With {.Url = m_URL}
+                   Assert.True(Srv.fbUPDAquery(m_Constring, "update stomas set st_mrp = 0 where st_cod = 'S2M0'", "", ""))
+                   Assert.True(Srv.fbUPDAquery(m_Constring, "update promas set pm_mrp = 0 where pm_cod = 'S2M0'", "", ""))
+                   Dim p = Screens.OpenFrom(Of POSNEW)(m.POSBillingToolStripMenuItem)
+                   p.TxtPc.Select()
+                   p.TxtPc.Text = "S2M0"
+                   ' Tab leaves the item box for the grid: the item goes into the bill.
+                   p.SelectNextControl(p.TxtPc, True, True, True, True)
+                   Assert.Equal(12.0, Val(p.Lblnet.Text))
+                   p.BtnPayCash.PerformClick()
+                   p.TxtCashPaid2.Text = "12"
+                   Ui.CloseModalForms = True
+                   Try
+                       p.BtnCashOk2.PerformClick()
+                   Finally
+                       Ui.CloseModalForms = False
+                   End Try
+                   Dim line = T2.Q("select h.sh_amt, d.sd_mrp from salhead h join saldet d on d.sd_shid = h.sh_id where d.sd_pc = 'S2M0' order by h.sh_id desc").Rows(0)
+                   Assert.Equal(12.0, CDbl(line("sh_amt")))
+                   Assert.Equal(0.0, CDbl(line("sd_mrp")))
+                   Close()
+               End Sub)
+    End Sub
+
     ''' <summary>Answers the next InputBox with text (a timer finds it once it is shown).</summary>
     Private Shared Sub Answer(text As String)
         Dim t As New System.Windows.Forms.Timer With {.Interval = 100}

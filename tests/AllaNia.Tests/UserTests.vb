@@ -203,6 +203,30 @@ Public Class UserTests
     End Sub
 
     <Fact>
+    Public Sub Settings_saved_twice_keep_the_print_flags_set_to_Yes()
+        Ui.Run(Sub()
+                   Dim m = Ui.Login("ADMIN", "admin")
+                   Try
+                       Dim f = OpenFrom(Of Settings)(m.Settings)
+                       f.CmbVouRef.SelectedIndex = 1
+                       f.CmbSalesSummary.SelectedIndex = 1
+                       f.CmbCollectionsummary.SelectedIndex = 1
+                       f.CmdSave.PerformClick()
+                       CloseAll()
+                       Dim g = OpenFrom(Of Settings)(m.Settings)
+                       Assert.Equal("Yes", g.CmbVouRef.Text)
+                       Assert.Equal("Yes", g.CmbSalesSummary.Text)
+                       Assert.Equal("Yes", g.CmbCollectionsummary.Text)
+                       g.CmdSave.PerformClick()
+                       Assert.Equal("1 1 1", Scalar("select concat_ws(' ', sy_vnn, sy_ss, sy_cs) from sysc"))
+                   Finally
+                       CloseAll()
+                       Exec("update sysc set sy_vnn = '0', sy_ss = '0', sy_cs = '0'")
+                   End Try
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub A_loyalty_type_saved_with_a_blank_number_gets_one()
         Ui.Run(Sub()
                    Dim m = Ui.Login("ADMIN", "admin")
