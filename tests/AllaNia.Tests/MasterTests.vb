@@ -382,4 +382,53 @@ Public Class MasterTests
                    End Try
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub The_search_of_Profit_Centre_picks_a_row_from_the_search_and_hands_the_windows_back()
+        Ui.Run(Sub()
+                   Dim m = Ui.Login("ADMIN", "admin")
+                   Try
+                       Dim f = OpenFrom(Of ProfitCentre)(m.Profit_Centre)
+                       Dim picked As String = Nothing
+                       Dim pick As New System.Windows.Forms.Timer With {.Interval = 200}
+                       AddHandler pick.Tick, Sub()
+                                                 Dim s = Ui.Open(Of Search_FrmNew)()
+                                                 If s Is Nothing OrElse Not s.Visible OrElse s.DgvSearch.RowCount = 0 Then Return
+                                                 pick.Stop()
+                                                 picked = Trim(CStr(s.DgvSearch.GetRowCellValue(0, "PR_COD")))
+                                                 ' Enter on the list, as the message loop hands the key to the focused grid.
+                                                 s.DgvSearch.Focus()
+                                                 Dim grid = s.GridControl1.Controls.OfType(Of DataGridView)().First()
+                                                 Dim key = Message.Create(grid.Handle, &H100, New IntPtr(Keys.Enter), IntPtr.Zero)
+                                                 If Not grid.PreProcessMessage(key) Then grid.WindowTarget.OnMessage(key)
+                                             End Sub
+                       pick.Start()
+                       f.BtnSrch.PerformClick()
+                       Ui.Until(Function() picked IsNot Nothing AndAlso Ui.Open(Of Search_FrmNew)() Is Nothing, 20)
+                       Application.DoEvents()
+                       Assert.Equal(picked, f.TxtCode.Text.Trim())
+                       Assert.True(f.Enabled)
+                       Assert.True(m.Enabled)
+                   Finally
+                       CloseAll()
+                   End Try
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub A_master_closed_by_its_title_bar_X_leaves_the_main_window_answering()
+        Ui.Run(Sub()
+                   Dim m = Ui.Login("ADMIN", "admin")
+                   Dim f = OpenFrom(Of ProfitCentre)(m.Profit_Centre)
+                   ' Mono draws an MDI child's title bar itself; its X calls Close.
+                   f.Close()
+                   Application.DoEvents()
+                   Assert.True(m.Enabled)
+                   Assert.DoesNotContain(f, m.MdiChildren)
+                   Dim again = OpenFrom(Of ProfitCentre)(m.Profit_Centre)
+                   Assert.NotSame(f, again)
+                   Assert.True(again.Visible)
+                   again.Close()
+               End Sub)
+    End Sub
 End Class

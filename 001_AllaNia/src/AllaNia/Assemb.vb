@@ -750,7 +750,7 @@ eventexitsub:
     ''' </summary>
     Private Sub SpRct_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Me.AutoValidate = Windows.Forms.AutoValidate.Disable
-        Me.Dispose()
+        e.Cancel = False
     End Sub
     ''' <summary>
     ''' KeyPreview is on, so these keys reach the form before the focused control.

@@ -13,7 +13,7 @@ Partial Public Class BRJVMDRXgrid
             ' Validation is switched off first, so the Validating handlers that cancel on a blank
             ' code or branch cannot hold the form open while it closes.
             Me.AutoValidate = Windows.Forms.AutoValidate.Disable
-            Me.Dispose()
+            e.Cancel = False
         Catch ex As Exception
         End Try
 

@@ -11,7 +11,7 @@ Partial Public Class BRMCRVOUXgrid
             ' Validation is disabled first so a Validating handler that sets Cancel cannot keep
             ' the form from closing.
             Me.AutoValidate = Windows.Forms.AutoValidate.Disable
-            Me.Dispose()
+            e.Cancel = False
         Catch
         End Try
     End Sub

@@ -17,7 +17,7 @@ Partial Public Class BRMDRVOUXgrid
             ' With AutoValidate off, closing does not run the Validating handlers, which could
             ' cancel and hold focus.
             Me.AutoValidate = System.Windows.Forms.AutoValidate.Disable
-            Me.Dispose()
+            e.Cancel = False
         Catch
         End Try
     End Sub

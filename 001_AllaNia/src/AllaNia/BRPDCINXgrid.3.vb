@@ -19,7 +19,7 @@ Partial Public Class BRPDCINXgrid
 
             ' Stops pending Validating handlers from cancelling the close.
             Me.AutoValidate = Windows.Forms.AutoValidate.Disable
-            Me.Dispose()
+            e.Cancel = False
         Catch
         End Try
     End Sub

@@ -12,7 +12,7 @@ Partial Public Class BRPDCOUTXgrid
     Private Sub ReceiptVoucher_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Try
             Me.AutoValidate = Windows.Forms.AutoValidate.Disable
-            Dispose()
+            e.Cancel = False
         Catch
         End Try
     End Sub

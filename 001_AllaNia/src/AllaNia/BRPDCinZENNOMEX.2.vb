@@ -13,7 +13,7 @@ Partial Public Class BRPDCinZENNOMEX
             ' Turning off AutoValidate stops a Validating handler that cancels from holding the
             ' form open while it closes.
             Me.AutoValidate = Windows.Forms.AutoValidate.Disable
-            Me.Dispose()
+            e.Cancel = False
         Catch
         End Try
 

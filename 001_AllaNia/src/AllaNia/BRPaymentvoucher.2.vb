@@ -17,9 +17,7 @@ Partial Public Class BRPaymentvoucher
             ' Validation is switched off first so that Validating handlers on the controls do not
             ' run while the form closes and cannot hold it open over a half-filled field.
             AutoValidate = Windows.Forms.AutoValidate.Disable
-            ' The form and its controls are disposed here, so this instance cannot be shown again
-            ' after it closes.
-            Me.Dispose()
+            e.Cancel = False
         Catch ex As Exception
 
         End Try

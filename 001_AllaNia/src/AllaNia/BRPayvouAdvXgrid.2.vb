@@ -15,7 +15,7 @@ Partial Public Class BRPayvouAdvXgrid
             ' Auto validation is switched off before disposing so a failing Validating handler
             ' cannot hold up closing.
             AutoValidate = Windows.Forms.AutoValidate.Disable
-            Call Dispose()
+            e.Cancel = False
         Catch
         End Try
     End Sub

@@ -10,7 +10,7 @@ Partial Public Class BRPayvouXgrid
             ' With validation off, a failing Validating handler cannot stop the form from closing.
             Me.AutoValidate = AutoValidate.Disable
 
-            Me.Dispose()
+            e.Cancel = False
         Catch
 
         End Try

@@ -84,9 +84,7 @@ Partial Public Class BRPdcOut
             ' show an error while the form is shutting down.
             AutoValidate = Windows.Forms.AutoValidate.Disable
 
-            ' The form is disposed here, while closing is still in progress, which releases its
-            ' controls and components.
-            Me.Dispose()
+            e.Cancel = False
 
         Catch ex As Exception
 

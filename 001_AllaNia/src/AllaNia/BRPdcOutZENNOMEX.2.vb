@@ -16,7 +16,7 @@ Partial Public Class BRPdcOutZENNOMEX
             ' Validation is turned off first, so a Validating handler that cancels cannot block
             ' the form from closing.
             Me.AutoValidate = System.Windows.Forms.AutoValidate.Disable
-            Me.Dispose()
+            e.Cancel = False
 
         Catch
 

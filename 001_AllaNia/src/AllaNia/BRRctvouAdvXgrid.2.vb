@@ -11,7 +11,7 @@ Partial Public Class BRRctvouAdvXgrid
     Private Sub ReceiptVoucher_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Try
             Me.AutoValidate = Windows.Forms.AutoValidate.Disable
-            dispose()
+            e.Cancel = False
         Catch ex As Exception
         End Try
     End Sub

@@ -17,7 +17,7 @@ Partial Public Class BRRctvouXgrid
             ' Validating handlers cancel on invalid input, so validation is turned off here so it
             ' cannot block the close.
             Me.AutoValidate = AutoValidate.Disable
-            Me.Dispose()
+            e.Cancel = False
         Catch
         End Try
     End Sub

@@ -32,9 +32,7 @@ Partial Public Class BRReceiptvoucher
             ' Validation is turned off first, so no control's Validating handler runs as focus
             ' leaves controls while the form is torn down.
             Me.AutoValidate = Windows.Forms.AutoValidate.Disable
-            ' Calling Dispose inside the closing event means the closing sequence finishes on a
-            ' disposed form. Any exception thrown here is dropped by the empty Catch.
-            Me.Dispose()
+            e.Cancel = False
         Catch
         End Try
     End Sub

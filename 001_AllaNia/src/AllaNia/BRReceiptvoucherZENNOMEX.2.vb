@@ -16,7 +16,7 @@ Partial Public Class BRReceiptvoucherZENNOMEX
     Private Sub ReceiptVoucher_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         Try
             Me.AutoValidate = Windows.Forms.AutoValidate.Disable
-            Me.Dispose()
+            e.Cancel = False
         Catch
         End Try
     End Sub

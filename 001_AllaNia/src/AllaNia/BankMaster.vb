@@ -15,7 +15,7 @@ Public Class BankMaster
         ' Turning off automatic validation before closing stops the code box's Validating handler,
         ' which cancels on an empty code, from holding the form open.
         Me.AutoValidate = Windows.Forms.AutoValidate.Disable
-        Me.Dispose()
+        e.Cancel = False
     End Sub
     Private Sub BankMaster_KeyPress(sender As Object, e As KeyPressEventArgs) Handles Me.KeyPress
         ' KeyPreview is on, so this sees keys typed in every box and keeps semicolons out of all

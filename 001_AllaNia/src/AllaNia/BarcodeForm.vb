@@ -21,7 +21,7 @@ Public Class BarcodeForm
     ''' </summary>
     Private Sub Barcode_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Me.AutoValidate = Windows.Forms.AutoValidate.Disable
-        Dispose()
+        e.Cancel = False
     End Sub
 
     Private Sub Barcode_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown

@@ -214,7 +214,7 @@ Partial Public Class BillEdit
             ' Turning validation off first stops a Validating handler on the focused control from
             ' blocking the close.
             AutoValidate = Windows.Forms.AutoValidate.Disable
-            Me.Dispose()
+            e.Cancel = False
             Mainform.ToolStripStatusLabel1.Text = ""
         Else
             ' Choosing No keeps the form open and hides the cash panel.

@@ -17,7 +17,7 @@ Partial Public Class BrJVXgrid
     Private Sub BrJVXgrid_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Try
             Me.AutoValidate = Windows.Forms.AutoValidate.Disable
-            Me.Dispose()
+            e.Cancel = False
         Catch ex As Exception
         End Try
     End Sub

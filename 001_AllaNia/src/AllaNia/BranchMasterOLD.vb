@@ -11,7 +11,7 @@ Public Class BranchMasterOLD
         ' Validation is turned off first so the empty-code check in TxtCode_Validating cannot
         ' block the form while it closes.
         Me.AutoValidate = Windows.Forms.AutoValidate.Disable
-        Me.Dispose()
+        e.Cancel = False
     End Sub
     Private Sub BranchMaster_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyCode = Keys.Escape Then

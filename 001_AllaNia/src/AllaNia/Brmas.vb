@@ -371,7 +371,7 @@ Public Class Brmas
         ' Turning validation off first lets the form close even when the code or business unit box
         ' would cancel validation.
         Me.AutoValidate = Windows.Forms.AutoValidate.Disable
-        Me.Dispose()
+        e.Cancel = False
     End Sub
 
 

@@ -40,7 +40,7 @@ Public Class CRNote
         Try
             ' Validation is turned off so that a cancelled Validating event cannot block closing.
             Me.AutoValidate = Windows.Forms.AutoValidate.Disable
-            Me.Dispose()
+            e.Cancel = False
         Catch
         End Try
     End Sub

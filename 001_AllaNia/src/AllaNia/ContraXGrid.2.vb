@@ -27,7 +27,7 @@ Partial Public Class ContraXgrid
             ' Validation is turned off so a Validating handler that cancels cannot block the
             ' close.
             Me.AutoValidate = AutoValidate.Disable
-            Dispose()
+            e.Cancel = False
         Catch
         End Try
     End Sub

@@ -17,7 +17,7 @@ Partial Public Class Contravou
             ' Validation is switched off first: otherwise closing validates the focused control,
             ' and a Validating handler that cancels would stop the form from closing.
             Me.AutoValidate = Windows.Forms.AutoValidate.Disable
-            Me.Dispose()
+            e.Cancel = False
         Catch
 
         End Try

@@ -17,7 +17,7 @@ Partial Public Class CreditNote
             ' both lines together are 40.
             PoleDisplay(Mid("       COUNTER" & StrDup(20, " "), 1, 20) & Mid("       CLOSED" & StrDup(20, " "), 1, 20), 0)
             Me.AutoValidate = Windows.Forms.AutoValidate.Disable
-            Me.Dispose()
+            e.Cancel = False
             Mainform.ToolStripStatusLabel1.Text = ""
         Else
             e.Cancel = True

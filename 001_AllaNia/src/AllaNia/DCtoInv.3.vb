@@ -373,7 +373,7 @@ Namespace allaNia
                 ' Validation is turned off so no control's validation can block the close once the
                 ' user has confirmed.
                 Me.AutoValidate = Windows.Forms.AutoValidate.Disable
-                Me.Dispose()
+                e.Cancel = False
                 My.Forms.Mainform.ToolStripStatusLabel1.Text = ""
 
             Else

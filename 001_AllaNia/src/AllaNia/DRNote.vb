@@ -68,7 +68,7 @@ Public Class DRNote
             ' Automatic validation is turned off so the cancelling Validating handlers do not stop
             ' the close.
             Me.AutoValidate = Windows.Forms.AutoValidate.Disable
-            Dispose()
+            e.Cancel = False
 
         Catch
         End Try

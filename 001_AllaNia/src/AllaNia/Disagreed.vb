@@ -11,7 +11,7 @@ Public Class Disagreed
 
     Private Sub Disagreed_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Try
-            Me.Dispose()
+            e.Cancel = False
         Catch
         End Try
     End Sub

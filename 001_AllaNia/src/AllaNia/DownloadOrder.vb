@@ -343,7 +343,7 @@ Public Class DownloadOrder
         ' Validation is turned off first so that Validating handlers which cancel, such as the
         ' blank voucher or bill number checks, are not run while the form is closing.
         AutoValidate = AutoValidate.Disable
-        Dispose()
+        e.Cancel = False
     End Sub
     Private Sub Get_Rpt(ByRef Ctl As ComboBox, ByVal Fl As String)
         ' Directory.GetFiles throws if the Reports folder does not exist. With a three-letter

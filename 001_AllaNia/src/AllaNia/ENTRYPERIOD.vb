@@ -9,7 +9,7 @@ Public Class ENTRYPERIOD
 
     Private Sub ENTRYPERIOD_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         AutoValidate = Windows.Forms.AutoValidate.Disable
-        Me.Dispose()
+        e.Cancel = False
     End Sub
 
     Private Sub ENTRYPERIOD_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load

@@ -13,7 +13,7 @@ Public Class GroupMaster
     Private Sub GroupMaster_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Closing must not be stopped by the Validating handlers that cancel on empty input.
         Me.AutoValidate = Windows.Forms.AutoValidate.Disable
-        Me.Dispose()
+        e.Cancel = False
     End Sub
 
     Sub scatter()

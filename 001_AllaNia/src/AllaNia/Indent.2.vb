@@ -366,7 +366,7 @@ Partial Public Class Indent
             ' Validation is turned off so handlers such as the voucher check cannot cancel the
             ' close.
             Me.AutoValidate = Windows.Forms.AutoValidate.Disable
-            Dispose()
+            e.Cancel = False
         Catch ex As Exception
 
         End Try

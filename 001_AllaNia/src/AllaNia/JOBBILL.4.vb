@@ -265,8 +265,7 @@ Partial Public Class JOBBILL
             ' Each display line is padded with spaces and then cut to exactly 20 characters.
             PoleDisplay(Mid("       COUNTER" & StrDup(20, " "), 1, 20) & Mid("       CLOSED" & StrDup(20, " "), 1, 20))
             Me.AutoValidate = Windows.Forms.AutoValidate.Disable
-            ' The form is disposed without cancelling, so closing goes ahead.
-            Me.Dispose()
+            e.Cancel = False
             Mainform.ToolStripStatusLabel1.Text = ""
         Else
             AltCash.Visible = False

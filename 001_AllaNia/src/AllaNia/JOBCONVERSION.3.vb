@@ -127,7 +127,7 @@ Partial Public Class JOBCONVERSION
         ' Turning off validation lets the form close even while a Validating handler would cancel,
         ' for example on a blank voucher number.
         Me.AutoValidate = Windows.Forms.AutoValidate.Disable
-        Me.Dispose()
+        e.Cancel = False
     End Sub
 
     Private Sub SpRct_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown

@@ -42,7 +42,7 @@ Partial Public Class JOBINWARD
         ' Keeps the Validating handlers, which cancel on a blank voucher, a blank bill number or
         ' an unknown supplier, from blocking the close.
         Me.AutoValidate = Windows.Forms.AutoValidate.Disable
-        Me.Dispose()
+        e.Cancel = False
     End Sub
 
     Private Sub SpRct_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown

@@ -165,7 +165,7 @@ Partial Public Class JOBISSUE
             PoleDisplay(Mid("       COUNTER" & StrDup(20, " "), 1, 20) & Mid("       CLOSED" & StrDup(20, " "), 1, 20))
             m_globalPmcod = ""
             Me.AutoValidate = Windows.Forms.AutoValidate.Disable
-            Me.Dispose()
+            e.Cancel = False
             Mainform.ToolStripStatusLabel1.Text = ""
         Else
             ' When the exit is declined, closing is cancelled and the payment panel is hidden.

@@ -209,7 +209,7 @@ Public Class JobImport
     ''' </summary>
     Private Sub SpRct_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         Me.AutoValidate = False
-        Me.Dispose()
+        e.Cancel = False
     End Sub
     ''' <summary>
     ''' Fills Ctl with the names of files in the Reports folder that match pattern Fl, without the

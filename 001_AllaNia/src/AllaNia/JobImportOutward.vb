@@ -157,7 +157,7 @@ Public Class JobImportOutward
         ' Turns validation off so that a control failing validation cannot keep the form from
         ' closing.
         Me.AutoValidate = Windows.Forms.AutoValidate.Disable
-        Me.Dispose()
+        e.Cancel = False
     End Sub
     Private Sub Get_Rpt(ByRef Ctl As ComboBox, ByVal Fl As String)
         ' Fl is a search pattern such as "*.rpt", and only the Reports folder under the startup

@@ -63,7 +63,7 @@ Public Class Journalvoucher
             ' Validation is switched off so failing field checks do not hold the form open while
             ' it is disposed.
             Me.AutoValidate = Windows.Forms.AutoValidate.Disable
-            Me.Dispose()
+            e.Cancel = False
         Catch
         End Try
     End Sub

@@ -25,7 +25,7 @@ Partial Public Class LPONEW
         ' Validation is turned off before closing, so Validating handlers that set e.Cancel cannot
         ' block the close.
         Me.AutoValidate = Windows.Forms.AutoValidate.Disable
-        Me.Dispose()
+        e.Cancel = False
     End Sub
     Private Sub SpRct_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then

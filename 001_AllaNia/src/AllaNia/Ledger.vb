@@ -61,7 +61,7 @@ Public Class Ledger
         ' With validation off, a Validating handler that cancels on a bad account or branch code
         ' cannot stop the form from closing.
         Me.AutoValidate = Windows.Forms.AutoValidate.Disable
-        Me.Dispose()
+        e.Cancel = False
     End Sub
     Private Sub SpRct_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyCode = Keys.F5 Then

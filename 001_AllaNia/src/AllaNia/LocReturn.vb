@@ -76,7 +76,7 @@ Public Class LocReturn
     Private Sub SpRct_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If MsgBox("Do You Want to Exit", vbQuestion + vbYesNo + vbDefaultButton2) = MsgBoxResult.Yes Then
             AutoValidate = Windows.Forms.AutoValidate.Disable
-            Dispose()
+            e.Cancel = False
             Mainform.ToolStripStatusLabel1.Text = ""
         Else e.Cancel = True
         End If

@@ -15,7 +15,7 @@ Public Class Macid
 
     Private Sub Macid_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         AutoValidate = Windows.Forms.AutoValidate.Disable
-        Me.Dispose()
+        e.Cancel = False
     End Sub
 
     Private Sub Macid_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load

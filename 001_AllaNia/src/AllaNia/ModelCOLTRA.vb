@@ -186,7 +186,6 @@ Public Class ModelCOLTRA
         ' Turning off validation keeps TxtCode_Validating from reloading the grid while the form
         ' closes.
         Me.AutoValidate = AutoValidate.Disable
-        Me.Dispose()
     End Sub
 
     Private Sub Stock_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
@@ -211,7 +210,6 @@ Public Class ModelCOLTRA
 
     Private Sub btnexit_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnClose.Click
         Me.Close()
-        Me.Dispose()
     End Sub
 
     Private Sub GridView1_CustomColumnDisplayText(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.CustomColumnDisplayTextEventArgs) Handles GridView1.CustomColumnDisplayText

@@ -36,7 +36,7 @@ Public Class Nonmov
     ''' </summary>
     Private Sub BrLedger_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Me.AutoValidate = Windows.Forms.AutoValidate.Disable
-        Me.Dispose()
+        e.Cancel = False
     End Sub
     ''' <summary>
     ''' Builds the grid from RPT_NonMove and adds a total row at the end.

@@ -63,7 +63,7 @@ Public Class OUT
     ''' </summary>
     Private Sub SpRct_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         AutoValidate = Windows.Forms.AutoValidate.Disable
-        Me.Dispose()
+        e.Cancel = False
     End Sub
     ''' <summary>
     ''' With KeyPreview on, this runs before the grid's own KeyDown. On Escape in the grid, this

@@ -47,7 +47,7 @@ Public Class Opvoucher
         Try
             ' Validation is switched off first so the Validating handlers cannot cancel the close.
             Me.AutoValidate = Windows.Forms.AutoValidate.Disable
-            Me.Dispose()
+            e.Cancel = False
 
         Catch ex As Exception
         End Try

@@ -16,7 +16,7 @@ Partial Public Class PDCOUT
             ' Without this, the Validating handlers could cancel the close when a field is blank
             ' or invalid, because they set e.Cancel.
             Me.AutoValidate = Windows.Forms.AutoValidate.Disable
-            Me.Dispose()
+            e.Cancel = False
         Catch ex As Exception
         End Try
     End Sub

@@ -17,7 +17,7 @@ Partial Public Class Paymentvoucher
         Try
             ' Stops field validation from holding up the close.
             Me.AutoValidate = Windows.Forms.AutoValidate.Disable
-            Me.Dispose()
+            e.Cancel = False
         Catch
         End Try
     End Sub

@@ -119,7 +119,7 @@ Public Class ProInfo
         ' Automatic validation is turned off here, so a failing Validating handler on the code box
         ' cannot hold the form open while it closes.
         Me.AutoValidate = Windows.Forms.AutoValidate.Disable
-        Me.Dispose()
+        e.Cancel = False
     End Sub
 
     Private Sub SpMas_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown

@@ -143,7 +143,7 @@ Partial Public Class ProctMaster
         ' Validation is turned off first so a control failing its Validating event cannot cancel
         ' the close.
         AutoValidate = System.Windows.Forms.AutoValidate.Disable
-        Me.Dispose()
+        e.Cancel = False
     End Sub
 
     Private Sub ProductMaster_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress

@@ -181,7 +181,7 @@ Public Class ProductSubCat
         ' With AutoValidate on, a cancelled code validation would block closing. Turning it off
         ' lets the window close.
         Me.AutoValidate = Windows.Forms.AutoValidate.Disable
-        Me.Dispose()
+        e.Cancel = False
     End Sub
 
     Private Sub ProductCategory_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress

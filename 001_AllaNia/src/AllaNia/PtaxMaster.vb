@@ -14,7 +14,7 @@ Public Class PtaxMaster
     ''' </summary>
     Private Sub frmTaxMaster_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         Me.AutoValidate = System.Windows.Forms.AutoValidate.Disable
-        Me.Dispose()
+        e.Cancel = False
     End Sub
     ''' <summary>
     ''' KeyPreview is on, so the form sees keys before the focused control. Enter acts as Tab here.

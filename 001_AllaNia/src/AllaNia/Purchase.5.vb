@@ -48,7 +48,7 @@ Partial Public Class Purchase
         AutoValidate = Windows.Forms.AutoValidate.Disable
 
         m_globalPmcod = ""
-        Dispose()
+        e.Cancel = False
     End Sub
 #End Region
 #Region "SpRct_KeyDown"

@@ -165,7 +165,7 @@ Partial Public Class PurchaseReturn
         ' Disabling validation lets the form close even when a field's Validating handler would
         ' cancel.
         Me.AutoValidate = Windows.Forms.AutoValidate.Disable
-        Me.Dispose()
+        e.Cancel = False
         Exit Sub
     End Sub
 

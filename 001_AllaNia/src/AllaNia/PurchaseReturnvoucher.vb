@@ -51,7 +51,7 @@ Public Class PurchaseReturnvoucher
     Private Sub ReceiptVoucher_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         Try
             Me.AutoValidate = Windows.Forms.AutoValidate.Disable
-            Me.Dispose()
+            e.Cancel = False
         Catch
         End Try
     End Sub

@@ -134,7 +134,7 @@ Public Class RackNRate
 
     Private Sub ProductMaster_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Me.AutoValidate = Windows.Forms.AutoValidate.Disable
-        Me.Dispose()
+        e.Cancel = False
     End Sub
 
     Private Sub ProductMaster_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress

@@ -19,7 +19,7 @@ Partial Public Class RentIssue
             ' that has focus.
             Me.AutoValidate = Windows.Forms.AutoValidate.Disable
 
-            Me.Dispose()
+            e.Cancel = False
 
             My.Forms.Mainform.ToolStripStatusLabel1.Text = ""
         Else

@@ -320,7 +320,7 @@ Partial Public Class RentReturn
             ' that has focus.
             Me.AutoValidate = Windows.Forms.AutoValidate.Disable
 
-            Me.Dispose()
+            e.Cancel = False
 
             My.Forms.Mainform.ToolStripStatusLabel1.Text = ""
         Else

@@ -50,7 +50,7 @@ Public Class SalesReturnvoucher
             ' With automatic validation off, a control whose Validating cancels cannot keep the
             ' form from closing.
             Me.AutoValidate = Windows.Forms.AutoValidate.Disable
-            Me.Dispose()
+            e.Cancel = False
         Catch
         End Try
     End Sub

@@ -42,7 +42,7 @@ Public Class Salesvoucher
             ' Validation is disabled so that a Validating handler that cancels cannot block the
             ' form from closing.
             Me.AutoValidate = Windows.Forms.AutoValidate.Disable
-            Me.Dispose()
+            e.Cancel = False
         Catch
         End Try
     End Sub

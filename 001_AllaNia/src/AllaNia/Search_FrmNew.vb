@@ -223,7 +223,6 @@ Public Class Search_FrmNew
 
             RtnControl.text = Trim(RnullS(Me.DgvSearch.GetRowCellValue(Crow, m_ColDetails(RtnColumn))))
 
-            Me.Dispose()
             Me.Close()
         Catch
 
@@ -263,7 +262,6 @@ Public Class Search_FrmNew
             If e.KeyCode = Keys.Enter Then
                 If DgvSearch.RowCount > 0 Then
                     RtnControl.text = Trim(RnullS(Me.DgvSearch.GetRowCellValue(Crow, RtnColumn)))
-                    Me.Dispose()
                     Me.Close()
                 End If
 
@@ -301,7 +299,6 @@ Public Class Search_FrmNew
                 End If
             ElseIf e.KeyChar = Chr(27) Then
                 RtnControl.text = ""
-                Me.Dispose()
                 Me.Close()
             Else
                 TxtSearch.Text = TxtSearch.Text + IIf(e.KeyChar = " ", "%", e.KeyChar)
@@ -333,7 +330,6 @@ Public Class Search_FrmNew
 
                 RtnControl.text = Trim(RnullS(Me.DgvSearch.GetRowCellValue(Crow, m_ColDetails(RtnColumn))))
 
-                Me.Dispose()
                 Me.Close()
             End If
         Catch ex As Exception

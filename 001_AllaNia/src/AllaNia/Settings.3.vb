@@ -269,7 +269,7 @@ Partial Public Class Settings
         ' The Validating handlers cancel on an empty or unknown code. Switching off
         ' auto-validation lets the form close even while such a box holds focus.
         Me.AutoValidate = Windows.Forms.AutoValidate.Disable
-        Me.Dispose()
+        e.Cancel = False
     End Sub
 
     Private Sub Settings_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown

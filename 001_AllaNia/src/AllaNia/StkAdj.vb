@@ -441,7 +441,7 @@ Public Class StkAdj
         ' cannot block closing.
         Me.AutoValidate = Windows.Forms.AutoValidate.Disable
 
-        Me.Dispose()
+        e.Cancel = False
     End Sub
     Private Sub SPBill_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         ' Escape closes only while the batch panel is hidden. While it is shown, Escape goes to

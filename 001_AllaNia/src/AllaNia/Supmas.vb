@@ -20,7 +20,7 @@ Public Class Supmas
 
     Private Sub Supmas_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Me.AutoValidate = Windows.Forms.AutoValidate.Disable
-        Me.Dispose()
+        e.Cancel = False
     End Sub
 
     Private Sub Supmas_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown

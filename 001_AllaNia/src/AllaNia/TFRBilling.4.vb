@@ -419,7 +419,7 @@ Partial Public Class TFRBilling
             ' Validation is switched off before disposing. Otherwise a cancelled cell validation,
             ' such as the no-stock check, could hold focus and block the close.
             Me.AutoValidate = System.Windows.Forms.AutoValidate.Disable
-            Me.Dispose()
+            e.Cancel = False
         Else
             ' A declined exit re-enables the entry panels and hides the cash panel, so billing
             ' carries on.

@@ -20,7 +20,7 @@ Partial Public Class UserMas
         ' Turns off automatic validation before disposing, so the focused control's Validating
         ' handler cannot run or cancel while the form is torn down.
         Me.AutoValidate = Windows.Forms.AutoValidate.Disable
-        Me.Dispose()
+        e.Cancel = False
     End Sub
 
     Private Sub UserMas_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown

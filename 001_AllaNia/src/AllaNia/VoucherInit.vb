@@ -20,7 +20,7 @@ Public Class VoucherInit
 
     Private Sub VoucherInit_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         AutoValidate = Windows.Forms.AutoValidate.Disable
-        Me.Dispose()
+        e.Cancel = False
     End Sub
 
     Private Sub VoucherInit_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
