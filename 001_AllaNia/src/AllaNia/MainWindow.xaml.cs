@@ -21,6 +21,7 @@ using AllaNia.HomePage;
 using AllaNia.Presentation;
 using AllaNia.UserControls;
 using Image = System.Windows.Controls.Image;
+using PresentationData = AllaNia.Presentation.PresentationData;
 
 namespace AllaNia
 {
@@ -52,17 +53,33 @@ namespace AllaNia
         private BlankPage _blankPage;
         private Activities _activities;
         private int _pageNo;
+        /// <summary>
+        /// The page shown before the last page change; the return button goes back to it.
+        /// </summary>
+        private int _returnPageNo;
         private readonly Dictionary<int, StrokeCollection> _pageStrokes = new Dictionary<int, StrokeCollection>();
         private readonly Stack<StrokeCollection> _undo = new Stack<StrokeCollection>();
         private readonly Stack<StrokeCollection> _redo = new Stack<StrokeCollection>();
         private readonly List<UIElement> _pageElements = new List<UIElement>();
         private BookSettings _bookSettings;
+        /// <summary>
+        /// Screens over the board that offer no close path of their own: Esc closes the topmost.
+        /// </summary>
+        private readonly HashSet<UserControl> _hostClosed = new HashSet<UserControl>();
+        private readonly List<UserNote> _notes = new List<UserNote>();
+        private Transform _paletteTransform;
+        /// <summary>
+        /// The presentation being shown or prepared, and the sources chosen for it.
+        /// </summary>
+        private PresentationData _presentation;
+        private HashSet<int> _presentationSources = new HashSet<int>();
 
         public MainWindow()
         {
             InitializeComponent();
             Loaded += MainWindow_Loaded;
             Closing += MainWindow_Closing;
+            PreviewKeyDown += MainWindow_PreviewKeyDown;
         }
 
         private void MainWindow_Loaded(object sender, RoutedEventArgs e)
@@ -80,6 +97,7 @@ namespace AllaNia
 
             AddToolBox();
             inkCanvas.StrokeCollected += (s, args) => _redo.Clear();
+            inkCanvas.StrokeCollected += ShapeStroke;
             ShowHomePage();
         }
 
@@ -87,6 +105,7 @@ namespace AllaNia
         {
             if (_bookSettings == null)
                 return;
+            ShowNotes();
             try
             {
                 _bookSettings.LastPage = TmpPageNo;
@@ -144,6 +163,9 @@ namespace AllaNia
 
         private void ShowHomePage()
         {
+            _activities?.CloseActivities();
+            if (CommonService.BookMode == BookModes.PreparePresentation)
+                SavePresentation();
             CloseHomePage(_homePage);
             switch (_book.BookInfo.HomePageDisplayType)
             {
@@ -174,7 +196,8 @@ namespace AllaNia
                     special.ActivityClickedWithClose += (list, activity, closeEvent) =>
                     {
                         OpenActivities(list, activity);
-                        _activities.ActivititesClosedEventHandler += closeEvent;
+                        if (_activities != null)
+                            _activities.ActivititesClosedEventHandler += closeEvent;
                     };
                     special.BackButtonMouseDown += CloseHomePage;
                     special.ExamClicked += OpenExams;
@@ -249,14 +272,17 @@ namespace AllaNia
                 inkCanvas.DefaultDrawingAttributes.Height = thickness;
             };
             _toolBox.PageDisplayTypeEventHandler += () => ShowPage(_pageNo);
+            AddExtras();
 
             _toolBox.btnKapat.Click += (s, e) => Quit();
             _toolBox.btnMinimize.Click += (s, e) => WindowState = WindowState.Minimized;
-            _toolBox.btnFullScreen.Click += (s, e) =>
+            RoutedEventHandler fullScreen = (s, e) =>
             {
                 WindowState = WindowState == WindowState.Maximized ? WindowState.Normal : WindowState.Maximized;
                 _toolBox.SetFullScreenIcon(WindowState == WindowState.Maximized);
             };
+            _toolBox.btnFullScreen.Click += fullScreen;
+            _toolBox.btnSubBoxFullScreen.Click += fullScreen;
             _toolBox.btnHome.Click += (s, e) => ShowHomePage();
             _toolBox.btnSubBoxHome.Click += (s, e) => ShowHomePage();
             _toolBox.btnPages.Click += (s, e) => OpenContents();
@@ -278,8 +304,13 @@ namespace AllaNia
             _toolBox.btnFitToPage.Click += (s, e) => Zoom(1);
             _toolBox.btnGeri.Click += (s, e) => ShowPage(_pageNo - PageStep());
             _toolBox.btnIleri.Click += (s, e) => ShowPage(_pageNo + PageStep());
-            _toolBox.btnReturn.Click += (s, e) => ShowPage(TmpPageNo);
-            _toolBox.btnAboutAndHelp.Click += (s, e) => ShowOver(new AboutAndHelp());
+            _toolBox.btnReturn.Click += (s, e) => ShowPage(_returnPageNo);
+            _toolBox.btnAboutAndHelp.Click += (s, e) =>
+            {
+                var about = new AboutAndHelp();
+                about.btnKapat.Click += (o, a) => CloseOver(about);
+                ShowOver(about);
+            };
             _toolBox.btnEtkinlikler.Click += (s, e) => OpenPageActivities();
             _toolBox.btnSubBoxActivity.Click += (s, e) => OpenPageActivities();
             _toolBox.btnSubBoxPages.Click += (s, e) => OpenContents();
@@ -288,6 +319,130 @@ namespace AllaNia
             _toolBox.btnSubBoxZoomOut.Click += (s, e) => Zoom(boardScale.ScaleX / 1.2);
             _toolBox.btnSubBoxFitToPage.Click += (s, e) => Zoom(1);
             _toolBox.btnSubBoxMinimize.Click += (s, e) => WindowState = WindowState.Minimized;
+        }
+
+        /// <summary>
+        /// The book's extras (songs, posters, flash cards...) that hold activities, one button each
+        /// in the toolbox's extras panel; a button opens the extra's activities.
+        /// </summary>
+        private void AddExtras()
+        {
+            foreach (var extra in _book.Content?.Extras ?? new List<EnglsihBookContent>())
+            {
+                var activities = extra.ExtrasContent
+                    .SelectMany(d => d.Activity != null ? new List<ActivityModel> { d.Activity } : d.ExtrasContent.Where(x => x.Activity != null).Select(x => x.Activity).ToList())
+                    .ToList();
+                if (!activities.Any())
+                    continue;
+                var button = new ExtrasButtonControl(extra) { Width = 44, Height = 44, Margin = new Thickness(2), Cursor = Cursors.Hand };
+                button.MouseLeftButtonUp += (s, e) => OpenActivities(activities, activities.First());
+                _toolBox.AddExtraSuppliesButton(button);
+            }
+        }
+
+        /// <summary>
+        /// While activities show, the toolbox is the bar along the bottom of the window with their
+        /// next, previous and close buttons; otherwise the palette, where the user left it.
+        /// </summary>
+        private void SetToolBoxBar(bool bar)
+        {
+            _toolBox.SubToolBox = bar;
+            Canvas.SetLeft(_toolBox, bar ? 0 : 10);
+            Canvas.SetTop(_toolBox, bar ? 0 : 10);
+            _toolBox.Width = bar ? canvasToolBox.ActualWidth : double.NaN;
+            _toolBox.Height = bar ? canvasToolBox.ActualHeight : double.NaN;
+            if (bar)
+            {
+                _paletteTransform = _toolBox.RenderTransform;
+                _toolBox.RenderTransform = Transform.Identity;
+            }
+            else if (_paletteTransform != null)
+                _toolBox.RenderTransform = _paletteTransform;
+        }
+
+        /// <summary>
+        /// Activities and blank pages take the whole board: the page images hide and the ink canvas
+        /// takes the board's size. Uncovered, the canvas follows the page images again.
+        /// </summary>
+        private void CoverBoard(bool cover)
+        {
+            stackPages.Visibility = cover ? Visibility.Hidden : Visibility.Visible;
+            inkCanvas.Width = cover ? scrollBoard.ActualWidth : double.NaN;
+            inkCanvas.Height = cover ? scrollBoard.ActualHeight : double.NaN;
+            if (!cover)
+                inkCanvas.Background = Brushes.Transparent;
+            foreach (var element in _pageElements)
+                inkCanvas.Children.Remove(element);
+            _pageElements.Clear();
+            ShowNotes();
+        }
+
+        /// <summary>
+        /// With the shapes tool, the stroke drawn marks the box of the shape chosen in the shapes
+        /// box (AppSettingsModel.SelectedShape) and is replaced by that shape; a line runs from the
+        /// stroke's first point to its last.
+        /// </summary>
+        private void ShapeStroke(object sender, InkCanvasStrokeCollectedEventArgs e)
+        {
+            if (TmpToolMode != ToolMode.Shapes || AppSettingsModel.SelectedShape == Shapes.Freehand || e.Stroke.StylusPoints.Count < 2)
+                return;
+            var points = e.Stroke.StylusPoints.Select(p => p.ToPoint()).ToList();
+            var box = new Rect(new Point(points.Min(p => p.X), points.Min(p => p.Y)), new Point(points.Max(p => p.X), points.Max(p => p.Y)));
+            var side = Math.Min(box.Width, box.Height);
+            IEnumerable<Point> outline;
+            switch (AppSettingsModel.SelectedShape)
+            {
+                case Shapes.Line:
+                    outline = new[] { points.First(), points.Last() };
+                    break;
+                case Shapes.PolyLine:
+                    outline = points.Where((p, i) => i % 10 == 0 || i == points.Count - 1);
+                    break;
+                case Shapes.Square:
+                    outline = Corners(new Rect(box.Left, box.Top, side, side));
+                    break;
+                case Shapes.Rectangle:
+                    outline = Corners(box);
+                    break;
+                case Shapes.Triangle:
+                    var apex = new Point(box.Left + box.Width / 2, box.Top);
+                    outline = new[] { apex, box.BottomRight, box.BottomLeft, apex };
+                    break;
+                case Shapes.Circle:
+                    outline = Polygon(box, 72, 1);
+                    break;
+                case Shapes.Pentagon:
+                    outline = Polygon(box, 5, 1);
+                    break;
+                case Shapes.Hexagon:
+                    outline = Polygon(box, 6, 1);
+                    break;
+                default:
+                    outline = Polygon(box, 10, 0.4);
+                    break;
+            }
+            inkCanvas.Strokes.Remove(e.Stroke);
+            inkCanvas.Strokes.Add(new Stroke(new StylusPointCollection(outline), e.Stroke.DrawingAttributes));
+        }
+
+        private static IEnumerable<Point> Corners(Rect rect)
+        {
+            return new[] { rect.TopLeft, rect.TopRight, rect.BottomRight, rect.BottomLeft, rect.TopLeft };
+        }
+
+        /// <summary>
+        /// The corners of a polygon in the ellipse of box, the first at the top; every second corner
+        /// of a star lies at innerRatio of the radius. The first corner closes it.
+        /// </summary>
+        private static IEnumerable<Point> Polygon(Rect box, int corners, double innerRatio)
+        {
+            for (var i = 0; i <= corners; i++)
+            {
+                var angle = -Math.PI / 2 + 2 * Math.PI * i / corners;
+                var radius = i % 2 == 1 ? innerRatio : 1;
+                yield return new Point(box.Left + box.Width / 2 * (1 + radius * Math.Cos(angle)),
+                    box.Top + box.Height / 2 * (1 + radius * Math.Sin(angle)));
+            }
         }
 
         private void SetEditingMode(InkCanvasEditingMode mode)
@@ -341,8 +496,8 @@ namespace AllaNia
             if (CommonService.ShowMessage(Core.Properties.Resources.allania_quitapplicationmessage, "AllaNia",
                     MessageBoxButton.YesNo, MessageBoxImage.Question) == MessageBoxResult.Yes)
             {
-                if (CommonService.BookMode == BookModes.PreparePresentation && !SavePresentation())
-                    return;
+                if (CommonService.BookMode == BookModes.PreparePresentation)
+                    SavePresentation();
                 Application.Current.Shutdown();
             }
         }
@@ -357,8 +512,10 @@ namespace AllaNia
         }
 
         /// <summary>
-        /// Shows a page with its ink, its placed sources, activities and questions. The page image
-        /// is kept encoded in PageResource.
+        /// Shows a page with its ink, its placed sources, activities, questions and notes, laid out
+        /// as the page-layout setting says: one page, two pages side by side (the page and the
+        /// next), or one page across the board's width. The page images are kept encoded in
+        /// PageResource.
         /// </summary>
         private void ShowPage(int page)
         {
@@ -366,14 +523,17 @@ namespace AllaNia
                 return;
 
             _pageStrokes[_pageNo] = inkCanvas.Strokes;
+            if (page != _pageNo && _pageNo > _book.BookInfo.FirstPage)
+                _returnPageNo = _pageNo;
             _pageNo = page;
             TmpPageNo = page;
             inkCanvas.Strokes = _pageStrokes.ContainsKey(page) ? _pageStrokes[page] : new StrokeCollection();
             _undo.Clear();
             _redo.Clear();
 
+            var twoPages = CommonService.PageDisplayType == PageDisplayType.Double;
             var item = _book.BookItems.FirstOrDefault(x => x.ItemId == page);
-            var next = _book.BookItems.FirstOrDefault(x => x.ItemId == page + 1);
+            var next = twoPages ? _book.BookItems.FirstOrDefault(x => x.ItemId == page + 1) : null;
             AppSettingsModel.CurrentAndNextPage = Tuple.Create(item, next);
             _toolBox.SetPageNo(item?.ShowPageNo ?? page.ToString());
 
@@ -381,27 +541,71 @@ namespace AllaNia
                 inkCanvas.Children.Remove(element);
             _pageElements.Clear();
 
+            imgPage.Source = PageImage(page);
+            imgPage2.Source = next != null ? PageImage(page + 1) : null;
+            imgPage2.Visibility = next != null ? Visibility.Visible : Visibility.Collapsed;
+            SizePages();
+
+            PlacePageItems(item, page, 0);
+            if (next != null)
+                PlacePageItems(next, page + 1, imgPage.Width);
+            ShowNotes(next != null ? new[] { page, page + 1 } : new[] { page });
+        }
+
+        private ImageSource PageImage(int page)
+        {
             try
             {
                 var rm = new ResourceManager(CommonService.Resources.PageResource, Assembly.GetExecutingAssembly());
                 using (var ms = new MemoryStream(CommonService.Encrypt(
                            rm.GetObject("Page" + page + "." + AppSettingsModel.PageImageExtension) as byte[])))
                 {
-                    imgPage.Source = BitmapFrame.Create(ms, BitmapCreateOptions.None, BitmapCacheOption.OnLoad);
+                    return BitmapFrame.Create(ms, BitmapCreateOptions.None, BitmapCacheOption.OnLoad);
                 }
             }
             catch (Exception ex)
             {
-                imgPage.Source = null;
                 CommonService.ShowError(ex.Message, "Hata", "MW", MessageBoxButton.OK, MessageBoxImage.Exclamation);
+                return null;
             }
-
-            PlacePageItems(item);
         }
 
+        /// <summary>
+        /// Single: the whole page fits the board. Double: two pages fit side by side. SingleHalf:
+        /// the page takes the board's width, so half of it shows and the rest scrolls.
+        /// </summary>
+        private void SizePages()
+        {
+            var source = imgPage.Source as BitmapSource;
+            var aspect = source != null && source.PixelHeight > 0 ? (double)source.PixelWidth / source.PixelHeight
+                : _book.PageWidth > 0 && _book.PageHeight > 0 ? (double)_book.PageWidth / _book.PageHeight : 1 / Math.Sqrt(2);
+            var width = scrollBoard.ActualWidth;
+            var height = scrollBoard.ActualHeight;
+            switch (CommonService.PageDisplayType)
+            {
+                case PageDisplayType.SingleHalf:
+                    imgPage.Width = width;
+                    break;
+                case PageDisplayType.Double:
+                    imgPage.Width = Math.Min(width / 2, height * aspect);
+                    break;
+                default:
+                    imgPage.Width = Math.Min(width, height * aspect);
+                    break;
+            }
+            imgPage.Height = imgPage.Width / aspect;
+            imgPage2.Width = imgPage.Width;
+            imgPage2.Height = imgPage.Height;
+        }
+
+        /// <summary>
+        /// How much the page is shrunk or grown on the board, against the page size the book's
+        /// positions are given in.
+        /// </summary>
         private double PageRatio()
         {
-            return _book.PageWidth > 0 && imgPage.ActualWidth > 0 ? imgPage.ActualWidth / _book.PageWidth : 1;
+            var pageWidth = _book.PageWidth > 0 ? _book.PageWidth : (imgPage.Source as BitmapSource)?.PixelWidth ?? 0;
+            return pageWidth > 0 && imgPage.Width > 0 ? imgPage.Width / pageWidth : 1;
         }
 
         private void PlaceOnPage(UIElement element, double left, double top)
@@ -412,51 +616,103 @@ namespace AllaNia
             _pageElements.Add(element);
         }
 
-        private void PlacePageItems(BookActivity item)
+        /// <summary>
+        /// Places a page's sources, activities and questions; offsetX is where the page starts on
+        /// the board (the right page of two).
+        /// </summary>
+        private void PlacePageItems(BookActivity item, int pageNo, double offsetX)
         {
             var ratio = PageRatio();
             foreach (var source in item?.Sources ?? new List<ActivitySource>())
             {
+                var left = offsetX + source.XPosition * ratio;
+                var top = source.YPosition * ratio;
                 if (CommonService.BookMode == BookModes.PreparePresentation)
                 {
-                    PlaceOnPage(new PresentatitonSelectElement(source), source.XPosition * ratio, source.YPosition * ratio);
+                    var select = new PresentatitonSelectElement(source);
+                    if (_presentationSources.Contains(source.SourceId))
+                        select.IsSelected = true;
+                    select.PresentaitonIsSelected += (data, element) => _presentationSources.Add(((ActivitySource)data).SourceId);
+                    select.PresentaitonIsCanceled += (data, element) => _presentationSources.Remove(((ActivitySource)data).SourceId);
+                    PlaceOnPage(select, left, top);
                     continue;
                 }
+                if (CommonService.BookMode == BookModes.Presentation && _presentation != null && !_presentation.SourceIds.Contains(source.SourceId))
+                    continue;
                 if (source.IconType == "gizle")
                 {
-                    PlaceOnPage(new ShowHide(source, ratio, source.Width, source.Height), source.XPosition * ratio, source.YPosition * ratio);
+                    PlaceOnPage(new ShowHide(source, ratio, source.Width, source.Height), left, top);
                     continue;
                 }
                 if (source.IconImage == Enums.Icon.Sound || source.IconImage == Enums.Icon.Video || source.IconImage == Enums.Icon.Link)
                 {
-                    var media = new PlacedMediaElement(source, source.YPosition * ratio, source.XPosition * ratio);
-                    media.IconClicked += (s, top, left) => OpenSource(((PlacedMediaElement)s).ElementTag);
-                    PlaceOnPage(media, source.XPosition * ratio, source.YPosition * ratio);
+                    var media = new PlacedMediaElement(source, top, left);
+                    media.IconClicked += (s, t, l) => OpenSource(((PlacedMediaElement)s).ElementTag);
+                    PlaceOnPage(media, left, top);
                     continue;
                 }
-                var placed = new PlacedElement(source, source.YPosition * ratio, source.XPosition * ratio);
-                placed.IconClicked += (s, top, left) => OpenSource(((PlacedElement)s).ElementTag, (PlacedElement)s);
-                PlaceOnPage(placed, source.XPosition * ratio, source.YPosition * ratio);
+                var placed = new PlacedElement(source, top, left);
+                placed.IconClicked += (s, t, l) => OpenSource(((PlacedElement)s).ElementTag, (PlacedElement)s);
+                PlaceOnPage(placed, left, top);
             }
 
-            var pageActivities = _book.BookActivities.Where(x => x.Page == _pageNo).ToList();
+            var pageActivities = _book.BookActivities.Where(x => x.Page == pageNo).ToList();
             foreach (var activity in pageActivities)
             {
-                var placed = new PlacedElement(activity, activity.YPosition * ratio, activity.XPosition * ratio);
+                var placed = new PlacedElement(activity, activity.YPosition * ratio, offsetX + activity.XPosition * ratio);
                 placed.IconClicked += (s, top, left) => OpenActivities(pageActivities, ((PlacedElement)s).ActivityModel);
-                PlaceOnPage(placed, activity.XPosition * ratio, activity.YPosition * ratio);
+                PlaceOnPage(placed, offsetX + activity.XPosition * ratio, activity.YPosition * ratio);
             }
 
             var coefficient = CommonService.QuestionIconPlacementQoefficient;
-            foreach (var question in _book.BookQuestions.Where(x => x.Page == _pageNo))
+            foreach (var question in _book.BookQuestions.Where(x => x.Page == pageNo))
             {
                 var info = new QuestionInfo(question);
                 info.MouseLeftButtonUp += (s, e) => OpenQuestion(question);
-                PlaceOnPage(info, question.QuestionPositionLeft * coefficient, question.QuestionPositionTop * coefficient);
+                PlaceOnPage(info, offsetX + question.QuestionPositionLeft * coefficient, question.QuestionPositionTop * coefficient);
 
                 foreach (var gap in question.GapFillingItems ?? new List<GapFillingItemModel>())
-                    PlaceOnPage(new GapFillingItem(ratio, gap.Width, gap.Height, GapFillingToolBoxType.FillBlanks), gap.X * ratio, gap.Y * ratio);
+                    PlaceOnPage(new GapFillingItem(ratio, gap.Width, gap.Height, GapFillingToolBoxType.FillBlanks), offsetX + gap.X * ratio, gap.Y * ratio);
             }
+        }
+
+        /// <summary>
+        /// Takes the notes off the board (a changed note saves itself as it leaves) and shows the
+        /// notes kept for pages from the book's Notes folder.
+        /// </summary>
+        private void ShowNotes(params int[] pages)
+        {
+            foreach (var note in _notes)
+                CloseOver(note);
+            _notes.Clear();
+            try
+            {
+                foreach (var info in Note.ReadNotes(NotesFolder).Where(n => pages.Contains(n.PageIndex)))
+                    ShowNote(info);
+            }
+            catch (Exception ex)
+            {
+                CommonService.ShowError(ex.Message, "Hata", "MW", MessageBoxButton.OK, MessageBoxImage.Exclamation);
+            }
+        }
+
+        private static string NotesFolder => CommonService.Paths.BaseBookDirectory + "Notes";
+
+        private void ShowNote(Note info)
+        {
+            var note = new UserNote(info.Left, info.Top)
+            {
+                NoteInfo = info,
+                HorizontalAlignment = HorizontalAlignment.Left,
+                VerticalAlignment = VerticalAlignment.Top
+            };
+            note.NoteIsClosedEventHandler += uc =>
+            {
+                _notes.Remove(note);
+                CloseOver(uc);
+            };
+            _notes.Add(note);
+            ShowOver(note);
         }
 
         private void OpenContents()
@@ -474,12 +730,12 @@ namespace AllaNia
                 thumbs.PageThumbClicked += ContentsPageClicked;
                 contents = thumbs;
             }
-            ShowOver(contents);
+            ShowOver(contents, true);
         }
 
         private void ContentsPageClicked(UserControl userControl, int pageIndex)
         {
-            grdUstKatman.Children.Remove(userControl);
+            CloseOver(userControl);
             ShowPage(pageIndex);
         }
 
@@ -524,14 +780,32 @@ namespace AllaNia
 
         #region Screens over the board
 
-        private void ShowOver(UserControl userControl)
+        /// <summary>
+        /// Shows a screen over the board. A screen that offers no close path of its own (no close
+        /// button or closing event) is shown with hostCloses, and Esc closes it.
+        /// </summary>
+        private void ShowOver(UserControl userControl, bool hostCloses = false)
         {
+            if (hostCloses)
+                _hostClosed.Add(userControl);
             grdUstKatman.Children.Add(userControl);
         }
 
         private void CloseOver(UserControl userControl)
         {
+            _hostClosed.Remove(userControl);
             grdUstKatman.Children.Remove(userControl);
+        }
+
+        private void MainWindow_PreviewKeyDown(object sender, KeyEventArgs e)
+        {
+            if (e.Key != Key.Escape)
+                return;
+            var top = grdUstKatman.Children.OfType<UserControl>().LastOrDefault(_hostClosed.Contains);
+            if (top == null)
+                return;
+            CloseOver(top);
+            e.Handled = true;
         }
 
         private string BookFile(string folder, string name)
@@ -574,7 +848,7 @@ namespace AllaNia
                         ShowOver(trueFalse);
                         return;
                     case "BDR":
-                        ShowOver(new ComparisonActivity(source));
+                        ShowOver(new ComparisonActivity(source), true);
                         return;
                 }
 
@@ -587,7 +861,7 @@ namespace AllaNia
                         ShowOver(video);
                         break;
                     case Enums.Icon.Animation:
-                        ShowOver(new FlashPlayer(BookFile(@"Book\Animations\", source.Content)));
+                        ShowOver(new FlashPlayer(BookFile(@"Book\Animations\", source.Content)), true);
                         break;
                     case Enums.Icon.Sound:
                         var sound = new SoundPlayer(BookFile(@"Book\Sound\", source.Content + ".mp3"), true);
@@ -595,7 +869,7 @@ namespace AllaNia
                         ShowOver(sound);
                         break;
                     case Enums.Icon.Link:
-                        ShowOver(new Browser(source));
+                        ShowOver(new Browser(source), true);
                         break;
                     case Enums.Icon.ImageArray:
                         var slides = new ImageList(_book.Slides.FirstOrDefault(x => x.Id == source.Content), CommonService.Paths.BaseBookDirectory);
@@ -638,26 +912,42 @@ namespace AllaNia
 
         private void OpenActivities(List<ActivityModel> activityList, ActivityModel activity)
         {
+            if (_activities != null)
+                return;
             try
             {
                 CloseHomePage(_homePage);
+                _pageStrokes[_pageNo] = inkCanvas.Strokes;
+                inkCanvas.Strokes = new StrokeCollection();
+                CoverBoard(true);
                 _activities = new Activities(activityList, inkCanvas, _toolBox, activity);
-                _activities.ActivititesClosedEventHandler += uc =>
-                {
-                    CloseOver(uc);
-                    CommonService.ActivityIsShowing = false;
-                    _activities = null;
-                    OpenBookAt(TmpPageNo);
-                };
-                _activities.QuestionInfoClickedEventHandler += (model, control) => ShowOver(new ActivityInfo(model));
+                _activities.ActivititesClosedEventHandler += CloseActivities;
+                _activities.QuestionInfoClickedEventHandler += (model, control) => ShowOver(new ActivityInfo(model), true);
                 _activities.AnswerImageClickedEventHandler += (model, control) => control.ShowActivityResult();
                 CommonService.ActivityIsShowing = true;
+                SetToolBoxBar(true);
                 ShowOver(_activities);
             }
             catch (Exception ex)
             {
                 CommonService.ShowError(ex.Message, "Hata", "ACT", MessageBoxButton.OK, MessageBoxImage.Exclamation);
             }
+        }
+
+        /// <summary>
+        /// The activities leave the board as they found it: their header and content go, the page's
+        /// own ink comes back and the book opens at the activity's page.
+        /// </summary>
+        private void CloseActivities(UserControl userControl)
+        {
+            CloseOver(userControl);
+            CommonService.ActivityIsShowing = false;
+            _activities = null;
+            inkCanvas.Children.Clear();
+            CoverBoard(false);
+            inkCanvas.Strokes = _pageStrokes.ContainsKey(_pageNo) ? _pageStrokes[_pageNo] : new StrokeCollection();
+            SetToolBoxBar(false);
+            OpenBookAt(TmpPageNo);
         }
 
         /// <summary>
@@ -678,19 +968,19 @@ namespace AllaNia
                 switch (question.QuestionType)
                 {
                     case QuestionType.AcikUclu:
-                        ShowOver(new OpenEndAnswer(question));
+                        ShowOver(new OpenEndAnswer(question) { Answer = question.Answer }, true);
                         return;
                     case QuestionType.YaziliSorulari:
-                        ShowOver(new DrawQuestionArea(question.Answer, question.QuestionNo, question.TestId, question.QuestionId, question.Page.ToString()));
+                        ShowOver(new DrawQuestionArea(question.Answer, question.QuestionNo, question.TestId, question.QuestionId, question.Page.ToString()), true);
                         return;
                     case QuestionType.BoslukDoldurma:
-                        ShowOver(new GapFillingExercise(question.Answer, question.QuestionNo, question.TestId, question.QuestionId, question.Page.ToString()));
+                        ShowOver(new GapFillingExercise(question.Answer, question.QuestionNo, question.TestId, question.QuestionId, question.Page.ToString()), true);
                         return;
                 }
 
                 if (question.IsSolutionUnitedQuestion)
                 {
-                    ShowOver(new SolutionUnitedQuestionIcon(question.Answer, question.QuestionNo, question.TestId, question.QuestionId, question.QuestionType));
+                    ShowOver(new SolutionUnitedQuestionIcon(question.Answer, question.QuestionNo, question.TestId, question.QuestionId, question.QuestionType), true);
                     return;
                 }
 
@@ -699,11 +989,11 @@ namespace AllaNia
                     var options = new Options(question.OptionsCount);
                     options.SetOpitons(question);
                     options.ReloadTest += () => options.Clear();
-                    ShowOver(options);
+                    ShowOver(options, true);
                 }
 
                 if (_book.BookInfo.Solution)
-                    ShowOver(string.IsNullOrEmpty(question.VideoSolutionUrl) ? (UserControl)new SolutionImage(question) : new RemoteSolutionImage(question));
+                    ShowOver(string.IsNullOrEmpty(question.VideoSolutionUrl) ? (UserControl)new SolutionImage(question) : new RemoteSolutionImage(question), true);
             }
             catch (Exception ex)
             {
@@ -711,25 +1001,26 @@ namespace AllaNia
             }
         }
 
+        /// <summary>
+        /// A new note of the page; it is saved when it leaves the board and shown again with its page.
+        /// </summary>
         private void AddNote(int pageNo)
         {
-            var note = new UserNote(BoardWidth / 3, BoardHeight / 3)
+            Directory.CreateDirectory(NotesFolder);
+            ShowNote(new Note
             {
-                NoteInfo = new Note
-                {
-                    FileName = CommonService.Paths.BaseBookDirectory + "Notes\\" + CommonService.GetGuid(false) + ".txt",
-                    PageIndex = pageNo,
-                    Not = ""
-                }
-            };
-            Directory.CreateDirectory(CommonService.Paths.BaseBookDirectory + "Notes");
-            note.NoteIsClosedEventHandler += CloseOver;
-            ShowOver(note);
+                FileName = NotesFolder + "\\" + CommonService.GetGuid(false) + ".txt",
+                PageIndex = pageNo,
+                Left = (int)(BoardWidth / 3),
+                Top = (int)(BoardHeight / 3),
+                Not = ""
+            });
         }
 
         /// <summary>
-        /// Blank pages cover the book page; each keeps its own ink, saved as .isf in the temp folder.
-        /// Over an activity the note pages open in their own window.
+        /// Blank pages cover the book page; each keeps its own ink, saved as .isf in the temp folder,
+        /// and its own background. Their toolbar stands along the bottom of the board. Over an
+        /// activity the note pages open in their own window.
         /// </summary>
         private void OpenBlankPage()
         {
@@ -742,17 +1033,26 @@ namespace AllaNia
                 return;
             CommonService.EmptyPageIsOpen = true;
             _pageStrokes[_pageNo] = inkCanvas.Strokes;
-            _blankPage = new BlankPage();
+            inkCanvas.Strokes = new StrokeCollection();
+            CoverBoard(true);
+            _blankPage = new BlankPage { VerticalAlignment = VerticalAlignment.Bottom, HorizontalAlignment = HorizontalAlignment.Center };
+            SetBlankBackground(_blankPage.BlankPageList[0]);
             _blankPage.BlankPageeIsClosedEventHandler += uc =>
             {
                 CloseOver(uc);
                 _blankPage = null;
                 CommonService.EmptyPageIsOpen = false;
+                CoverBoard(false);
                 inkCanvas.Strokes = _pageStrokes.ContainsKey(_pageNo) ? _pageStrokes[_pageNo] : new StrokeCollection();
+                ShowPage(_pageNo);
             };
-            _blankPage.AddBlankPageEventHandler += settings => inkCanvas.Strokes = new StrokeCollection();
+            _blankPage.AddBlankPageEventHandler += settings =>
+            {
+                inkCanvas.Strokes = new StrokeCollection();
+                SetBlankBackground(settings);
+            };
             _blankPage.LoadPageEventHandler += LoadBlankPageInk;
-            _blankPage.BackgroundIsChanged += settings => { };
+            _blankPage.BackgroundIsChanged += SetBlankBackground;
             _blankPage.SaveDrawing += SaveBlankPageInk;
             _blankPage.SavePage += SaveBlankPageInk;
             _blankPage.DeletePage += (file, index) => File.Delete(InkFile(file));
@@ -772,8 +1072,55 @@ namespace AllaNia
                 inkCanvas.Strokes.Save(stream);
         }
 
+        /// <summary>
+        /// Paints the blank page's background: white, or ruled lines, squares, dots, an isometric
+        /// grid or music staves, their spacing narrow, normal or wide.
+        /// </summary>
+        private void SetBlankBackground(BlankPageSettings settings)
+        {
+            var gap = settings.LineBreak == Breaks.Narrow ? 20.0 : settings.LineBreak == Breaks.Wide ? 45.0 : 30.0;
+            var tile = new Rect(0, 0, gap, gap);
+            string data;
+            switch (settings.BackgroundType)
+            {
+                case BackgroundTypes.Lined:
+                    data = FormattableString.Invariant($"M0 {gap} L{gap} {gap}");
+                    break;
+                case BackgroundTypes.Squared:
+                    data = FormattableString.Invariant($"M0 {gap} L{gap} {gap} M{gap} 0 L{gap} {gap}");
+                    break;
+                case BackgroundTypes.Dotted:
+                    data = FormattableString.Invariant($"M{gap / 2 - 1} {gap / 2} A1 1 0 1 1 {gap / 2 + 1} {gap / 2} A1 1 0 1 1 {gap / 2 - 1} {gap / 2}");
+                    break;
+                case BackgroundTypes.Izometrik:
+                    tile = new Rect(0, 0, gap * Math.Sqrt(3), gap);
+                    data = FormattableString.Invariant($"M0 0 L{tile.Width} {gap} M0 {gap} L{tile.Width} 0 M0 {gap} L{tile.Width} {gap}");
+                    break;
+                case BackgroundTypes.Music:
+                    tile = new Rect(0, 0, gap, gap * 3);
+                    data = string.Join(" ", Enumerable.Range(1, 5).Select(i => FormattableString.Invariant($"M0 {i * gap / 2} L{gap} {i * gap / 2}")));
+                    break;
+                default:
+                    inkCanvas.Background = Brushes.White;
+                    return;
+            }
+            var pen = new Pen(Brushes.LightGray, 1);
+            var drawing = new DrawingGroup();
+            drawing.Children.Add(new GeometryDrawing(Brushes.White, null, new RectangleGeometry(tile)));
+            drawing.Children.Add(new GeometryDrawing(Brushes.LightGray, pen, Geometry.Parse(data)));
+            inkCanvas.Background = new DrawingBrush(drawing)
+            {
+                TileMode = TileMode.Tile,
+                Viewport = tile,
+                ViewportUnits = BrushMappingMode.Absolute,
+                Viewbox = tile,
+                ViewboxUnits = BrushMappingMode.Absolute
+            };
+        }
+
         private void LoadBlankPageInk(BlankPageSettings settings)
         {
+            SetBlankBackground(settings);
             var file = InkFile(settings.SavedDrawingFileName ?? settings.DrawingFileName);
             if (!File.Exists(file))
             {
@@ -811,12 +1158,16 @@ namespace AllaNia
             var screen = new PresentationControlScreen { Owner = this };
             screen.OpenPresentationClicked += (data, window) =>
             {
+                _presentation = (PresentationData)data;
                 CommonService.BookMode = BookModes.Presentation;
                 ((Window)window).Close();
-                OpenBookAt(_book.BookInfo.FirstPage + 1);
+                OpenBookAt(_book.BookItems.Where(x => x.Sources.Any(y => _presentation.SourceIds.Contains(y.SourceId)))
+                    .Select(x => x.ItemId).DefaultIfEmpty(_book.BookInfo.FirstPage + 1).Min());
             };
             screen.EditPresentationClicked += (data, window) =>
             {
+                _presentation = (PresentationData)data;
+                _presentationSources = new HashSet<int>(_presentation.SourceIds);
                 CommonService.BookMode = BookModes.PreparePresentation;
                 ((Window)window).Close();
                 OpenBookAt(_book.BookInfo.FirstPage + 1);
@@ -826,14 +1177,19 @@ namespace AllaNia
         }
 
         /// <summary>
-        /// Ends preparing a presentation: the user keeps or drops the changes.
+        /// Ends preparing a presentation: the user keeps the sources chosen on its pages (they are
+        /// saved with it in Presentations.json) or drops them.
         /// </summary>
-        private bool SavePresentation()
+        private void SavePresentation()
         {
             var dialog = new CancelSave { Owner = this };
-            var result = dialog.ShowDialog();
+            if (dialog.ShowDialog() == true && _presentation != null)
+            {
+                _presentation.SourceIds = _presentationSources.ToList();
+                Presentation.Presentation.SavePresentation(_presentation);
+            }
             CommonService.BookMode = BookModes.Normal;
-            return result.HasValue;
+            _presentation = null;
         }
 
         #endregion

@@ -1,5 +1,6 @@
 using System.Windows;
 using AllaNia.Core.Enums;
+using AllaNia.Core.UserControls;
 using LeftRightAlignment = System.Windows.Forms.LeftRightAlignment;
 
 namespace AllaNia
@@ -46,6 +47,43 @@ namespace AllaNia
         private void btnRedo_Click(object sender, RoutedEventArgs e)
         {
             RedoDrawingEventHandler?.Invoke();
+        }
+
+        /// <summary>
+        /// Clears the screen's drawings, as the eraser box's clear-all does.
+        /// </summary>
+        private void clearScreen_Click(object sender, RoutedEventArgs e)
+        {
+            ClearDrawingsEventHandler?.Invoke();
+        }
+
+        /// <summary>
+        /// A pinned toolbox stays where it is; pressing again makes it movable.
+        /// </summary>
+        private void btnPinToolBox_Click(object sender, RoutedEventArgs e)
+        {
+            ToolBoxPinned = !ToolBoxPinned;
+        }
+
+        /// <summary>
+        /// Opens the timer beside the palette (above the bar), or closes it when it is open.
+        /// </summary>
+        private void btnTimerControl_Click(object sender, RoutedEventArgs e)
+        {
+            if (_activeRightSubToolBox == SubToolBoxType.TimerBox)
+            {
+                DisposeAltPalet(LeftRightAlignment.Right);
+                return;
+            }
+            SetSubTool(new TimerControl
+            {
+                VerticalAlignment = VerticalAlignment.Center,
+                HorizontalAlignment = HorizontalAlignment.Left,
+                Margin = SubToolBox
+                    ? new Thickness(btnSubBoxSettings.PointToScreen(new Point(0, 0)).X, 0, 0, grdSubBoxMainTool.ActualHeight)
+                    : _subBoxThickness
+            }, LeftRightAlignment.Right);
+            _activeRightSubToolBox = SubToolBoxType.TimerBox;
         }
     }
 }

@@ -209,6 +209,9 @@ namespace AllaNia
 
         private void Grid_MouseLeftButtonDown(object sender, EventArgs e)
         {
+            // A pinned palette, and the bar, stay where they are.
+            if (ToolBoxPinned || SubToolBox)
+                return;
             isDragging = true;
             var draggableControl = sender as System.Windows.Controls.UserControl;
             // This cast assumes the handler is attached only to MouseLeftButtonDown, which

@@ -9,6 +9,7 @@ namespace AllaNia.Core.Enums
         SelectShapeBox,
         SelectPageBox,
         NumericKeyboardBox,
-        SettingBox
+        SettingBox,
+        TimerBox
     }
 }

@@ -41,8 +41,8 @@ namespace AllaNia.Core.Models
         public static Tuple<BookActivity, BookActivity> CurrentAndNextPage;
 
         /// <summary>
-        /// Paints from MenuBgImage when ToolBoxWithBg is true and the image is loaded, otherwise
-        /// from ToolBoxColor.
+        /// Paints the dark theme's colour when DarkToolBox is set; otherwise from MenuBgImage when
+        /// ToolBoxWithBg is true and the image is loaded, else from ToolBoxColor.
         /// </summary>
         public static void SetBg(this Panel panel)
         {
@@ -61,6 +61,8 @@ namespace AllaNia.Core.Models
 
         private static Brush ToolBoxBrush()
         {
+            if (DarkToolBox)
+                return new SolidColorBrush(Color.FromRgb(30, 30, 30));
             if (ToolBoxWithBg && MenuBgImage != null)
                 return new ImageBrush(MenuBgImage);
             return ToolBoxColor ?? new SolidColorBrush(AppToolBoxColor ?? Color.FromRgb(70, 70, 70));

@@ -1,4 +1,8 @@
 using System;
+using System.Collections.Generic;
+using System.IO;
+using System.Linq;
+using System.Text;
 
 namespace AllaNia.Core.Models
 {
@@ -25,6 +29,18 @@ namespace AllaNia.Core.Models
         public override string ToString()
         {
             return $"{PageIndex};{SecondPage};{QuestionIndex};{Left};{Top};{FloorColorR};{FloorColorG};{FloorColorB}\n{Not}";
+        }
+
+        /// <summary>
+        /// The notes kept in folder, one .txt file each as UserNote writes them.
+        /// </summary>
+        public static List<Note> ReadNotes(string folder)
+        {
+            if (!Directory.Exists(folder))
+                return new List<Note>();
+            return Directory.GetFiles(folder, "*.txt")
+                .Select(file => Parse(file, File.ReadAllText(file, Encoding.Default)))
+                .ToList();
         }
 
         public static Note Parse(string fileName, string text)

@@ -244,6 +244,8 @@ namespace AllaNia.UserControls
                 activityHeader.txtActivityInfo.Visibility = string.IsNullOrEmpty(activityHeader.txtActivityInfo.Text)
                     ? Visibility.Collapsed
                     : Visibility.Visible;
+                // The header opens the activity's information (subject, title, page in the book).
+                activityHeader.MouseLeftButtonUp += (s, e) => QuestionInfoClickedEventHandler?.Invoke(CurrentActivity, this);
 
                 var actualWidth = activityHeader.Width;
                 var actualHeight = activityHeader.Height;
@@ -735,9 +737,17 @@ namespace AllaNia.UserControls
         #endregion
 
         #region Events
+        /// <summary>
+        /// Closing asks for the activities' result first (ShowActivityResult, through the owner's
+        /// AnswerImageClickedEventHandler); a No to its quit question keeps them open.
+        /// </summary>
         private void btnClose_Click(object sender, RoutedEventArgs e)
         {
             MainWindow.TmpPageNo = CurrentActivity.Page;
+
+            AnswerImageClickedEventHandler?.Invoke(CurrentActivity, this);
+            if (AnswerImageClickedEventHandler != null && !_activitiesCompleted)
+                return;
 
             CloseActivities();
         }

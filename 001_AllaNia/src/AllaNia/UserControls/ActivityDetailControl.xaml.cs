@@ -63,6 +63,14 @@ namespace AllaNia.UserControls
             // values must be set in the XAML.
             _coef = Math.Min(screenWidth / this.Width, screenHeight / this.Height);
             Loaded += ActivityDetailControl_Loaded;
+            // Esc closes the activity; the control takes the keyboard when it is shown.
+            Focusable = true;
+            Loaded += (s, e) => Focus();
+            KeyDown += (s, e) =>
+            {
+                if (e.Key == Key.Escape)
+                    OnActivityClosed(this);
+            };
         }
 
         /// <summary>

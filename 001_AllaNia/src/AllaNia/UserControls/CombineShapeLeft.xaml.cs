@@ -54,7 +54,7 @@ namespace AllaNia.UserControls
                 // The handler is attached again on every call to the shared resource, so repeated
                 // effects raise AnimasyonTamamlandi more than once per finish.
                 sb.Completed += sb_Completed;
-                sb.Begin();
+                sb.Begin(this);
             }
             catch (Exception)
             {
@@ -70,7 +70,7 @@ namespace AllaNia.UserControls
                     return;
                 }
                 sb.Completed += sb_Completed;
-                sb.Begin();
+                sb.Begin(this);
             }
             catch (Exception)
             {

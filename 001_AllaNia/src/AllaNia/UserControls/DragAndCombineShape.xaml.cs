@@ -106,7 +106,7 @@ namespace AllaNia.UserControls
                     return;
                 }
 
-                sb.Begin();
+                sb.Begin(this);
             }
             catch (Exception)
             {
@@ -122,7 +122,7 @@ namespace AllaNia.UserControls
                     return;
                 }
 
-                sb.Begin();
+                sb.Begin(this);
             }
             catch (Exception)
             {

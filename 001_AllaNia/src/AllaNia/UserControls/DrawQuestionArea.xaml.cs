@@ -1,5 +1,9 @@
+using System;
+using System.IO;
 using System.Windows;
 using System.Windows.Controls;
+using System.Windows.Input;
+using System.Windows.Media.Imaging;
 
 using System.Windows.Media.Effects;
 using AllaNia.Core.Services;
@@ -19,7 +23,7 @@ namespace AllaNia.UserControls
         public string PageNumber;
        
         /// <summary>
-        /// Only stores the given values; the answer and numbering are not checked here.
+        /// The answer and numbering are not checked here.
         /// </summary>
         public DrawQuestionArea(string answer, int questionNo, string testId, int questionId, string pageNumber)
         {
@@ -29,6 +33,27 @@ namespace AllaNia.UserControls
             QuestionId = questionId;
             TestId = testId;
             PageNumber = pageNumber;
+            magnifyIcon.MouseLeftButtonUp += magnifyIcon_MouseLeftButtonUp;
+        }
+
+        /// <summary>
+        /// The magnifier opens and closes the written answer's solution picture, the question's
+        /// C_{id}.jpg in the book's QuizVideo folder.
+        /// </summary>
+        private void magnifyIcon_MouseLeftButtonUp(object sender, MouseButtonEventArgs e)
+        {
+            var open = acikucluCevap.Visibility != Visibility.Visible;
+            if (open && Solution.Source == null)
+            {
+                var file = CommonService.Paths.BaseBookDirectory + $"Book\\Video\\QuizVideo\\C_{QuestionId}.jpg";
+                if (!File.Exists(file))
+                {
+                    CommonService.ShowMessage("Çözüm bulunamadı.\n" + file, "", "DQ");
+                    return;
+                }
+                Solution.Source = new BitmapImage(new Uri(file));
+            }
+            SavePageContent(open);
         }
         
         /// <summary>

@@ -1,5 +1,8 @@
 using System.Windows;
+using System;
 using System.Windows.Controls;
+using System.Windows.Input;
+using System.Windows.Media;
 using System.Windows.Media.Animation;
 
 namespace AllaNia.UserControls
@@ -22,6 +25,20 @@ namespace AllaNia.UserControls
             QuestionId = questionId;
             TestId = testId;
             PageNumber = pageNumber;
+            magnifyIcon.MouseLeftButtonUp += magnifyIcon_MouseLeftButtonUp;
+        }
+
+        /// <summary>
+        /// The magnifier opens the gaps' answer, growing out of nothing, and closes it again.
+        /// </summary>
+        private void magnifyIcon_MouseLeftButtonUp(object sender, MouseButtonEventArgs e)
+        {
+            _isOpen = !_isOpen;
+            if (_isOpen && gapFillingGrid.Children.Count == 0)
+                gapFillingGrid.Children.Add(new GapFillingAnswer(Answer));
+            var animation = new DoubleAnimation(_isOpen ? 1 : 0, TimeSpan.FromMilliseconds(300));
+            ScaleImage1.BeginAnimation(ScaleTransform.ScaleXProperty, animation);
+            ScaleImage1.BeginAnimation(ScaleTransform.ScaleYProperty, animation);
         }
     }
 }

@@ -42,6 +42,20 @@ namespace AllaNia.Presentation
             return removed > 0;
         }
 
+        /// <summary>
+        /// Stores the presentation over its saved copy (the same name and creation time).
+        /// </summary>
+        public static bool SavePresentation(PresentationData presentation)
+        {
+            var list = PresentationList.ToList();
+            var index = list.FindIndex(x => x.CreatedDateTick == presentation.CreatedDateTick && x.PresentationName == presentation.PresentationName);
+            if (index < 0)
+                return false;
+            list[index] = presentation;
+            Save(list);
+            return true;
+        }
+
         private static void Save(IEnumerable<PresentationData> list)
         {
             File.WriteAllText(DataFile, JsonConvert.SerializeObject(list.ToList()));
