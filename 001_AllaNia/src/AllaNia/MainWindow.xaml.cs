@@ -63,9 +63,10 @@ namespace AllaNia
         private readonly List<UIElement> _pageElements = new List<UIElement>();
         private BookSettings _bookSettings;
         /// <summary>
-        /// Screens over the board that offer no close path of their own: Esc closes the topmost.
+        /// Screens over the board that offer no close path of their own, each in the host that
+        /// closes it (its close button, or Esc for the topmost).
         /// </summary>
-        private readonly HashSet<UserControl> _hostClosed = new HashSet<UserControl>();
+        private readonly Dictionary<UserControl, Grid> _hosts = new Dictionary<UserControl, Grid>();
         private readonly List<UserNote> _notes = new List<UserNote>();
         private Transform _paletteTransform;
         /// <summary>
@@ -334,7 +335,7 @@ namespace AllaNia
                     .ToList();
                 if (!activities.Any())
                     continue;
-                var button = new ExtrasButtonControl(extra) { Width = 44, Height = 44, Margin = new Thickness(2), Cursor = Cursors.Hand };
+                var button = new ExtrasButtonControl(extra) { Width = 44, Height = 44, Margin = new Thickness(2), Cursor = Cursors.Hand, Background = Brushes.Transparent };
                 button.MouseLeftButtonUp += (s, e) => OpenActivities(activities, activities.First());
                 _toolBox.AddExtraSuppliesButton(button);
             }
@@ -782,18 +783,42 @@ namespace AllaNia
 
         /// <summary>
         /// Shows a screen over the board. A screen that offers no close path of its own (no close
-        /// button or closing event) is shown with hostCloses, and Esc closes it.
+        /// button or closing event) is shown with hostCloses: it stands in a host with a close
+        /// button in its top right corner, and Esc closes the topmost such screen.
         /// </summary>
         private void ShowOver(UserControl userControl, bool hostCloses = false)
         {
-            if (hostCloses)
-                _hostClosed.Add(userControl);
-            grdUstKatman.Children.Add(userControl);
+            if (!hostCloses)
+            {
+                grdUstKatman.Children.Add(userControl);
+                return;
+            }
+            var close = new Button
+            {
+                Content = "✕",
+                Width = 36,
+                Height = 36,
+                Margin = new Thickness(8),
+                HorizontalAlignment = HorizontalAlignment.Right,
+                VerticalAlignment = VerticalAlignment.Top
+            };
+            close.Click += (s, e) => CloseOver(userControl);
+            var host = new Grid();
+            host.Children.Add(userControl);
+            host.Children.Add(close);
+            _hosts[userControl] = host;
+            grdUstKatman.Children.Add(host);
         }
 
         private void CloseOver(UserControl userControl)
         {
-            _hostClosed.Remove(userControl);
+            if (_hosts.TryGetValue(userControl, out var host))
+            {
+                _hosts.Remove(userControl);
+                host.Children.Clear();
+                grdUstKatman.Children.Remove(host);
+                return;
+            }
             grdUstKatman.Children.Remove(userControl);
         }
 
@@ -801,7 +826,8 @@ namespace AllaNia
         {
             if (e.Key != Key.Escape)
                 return;
-            var top = grdUstKatman.Children.OfType<UserControl>().LastOrDefault(_hostClosed.Contains);
+            var top = _hosts.Where(x => grdUstKatman.Children.Contains(x.Value))
+                .OrderBy(x => grdUstKatman.Children.IndexOf(x.Value)).Select(x => x.Key).LastOrDefault();
             if (top == null)
                 return;
             CloseOver(top);
