@@ -678,17 +678,20 @@ namespace AllaNia
         }
 
         /// <summary>
-        /// Takes the notes off the board (a changed note saves itself as it leaves) and shows the
-        /// notes kept for pages from the book's Notes folder.
+        /// Takes the notes of other pages off the board (a changed note saves itself as it leaves)
+        /// and shows the notes kept for pages in the book's Notes folder; a note already shown stays.
         /// </summary>
         private void ShowNotes(params int[] pages)
         {
-            foreach (var note in _notes)
+            foreach (var note in _notes.Where(n => !pages.Contains(n.NoteInfo.PageIndex)).ToList())
+            {
+                _notes.Remove(note);
                 CloseOver(note);
-            _notes.Clear();
+            }
+            var shown = _notes.Select(n => n.NoteInfo.FileName).ToList();
             try
             {
-                foreach (var info in Note.ReadNotes(NotesFolder).Where(n => pages.Contains(n.PageIndex)))
+                foreach (var info in Note.ReadNotes(NotesFolder).Where(n => pages.Contains(n.PageIndex) && !shown.Contains(n.FileName)))
                     ShowNote(info);
             }
             catch (Exception ex)
