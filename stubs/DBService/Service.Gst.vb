@@ -1,5 +1,5 @@
 ' Stand-in for the DBService web service: the web methods of the GST returns (GSTR1 B2B, B2CS and
-' HSN summary) and of the e-invoice upload. They read the sales bills (salhead / saldet, defined with
+' HSN summary) and of the e-invoice upload. They read the sales bills not cancelled (salhead / saldet, defined with
 ' the sales screens in sql/accounts.Sales.sql: a line's taxable value is sd_amt less sd_disamt, a
 ' bill's value sh_amt - sh_disamt + sh_tax + sh_cess + sh_coi) with the customer accounts (acmas) and
 ' their addresses (acaddress: ad_stno is the customer's GSTIN, ad_state the place of supply when the
@@ -34,7 +34,7 @@ Partial Public Class DBService
             "coalesce(d.sd_stper, 0) as sd_stper, sum(coalesce(d.sd_amt, 0) - coalesce(d.sd_disamt, 0)) as sd_amt, sum(coalesce(d.sd_cessamt, 0)) as sd_cess " &
             "from salhead h join saldet d on d.sd_shid = h.sh_id " &
             "join acmas a on a.ac_cod = h.sh_cucod join acaddress ad on ad.ad_acid = a.ac_id " &
-            "where h.sh_dt::date between @f and @t and (@bc = '' or h.sh_brcod = @bc) and coalesce(trim(ad.ad_stno), '') <> '' " &
+            "where h.sh_dt::date between @f and @t and (@bc = '' or h.sh_brcod = @bc) and coalesce(h.sh_flg, '') <> 'C' and coalesce(trim(ad.ad_stno), '') <> '' " &
             "group by h.sh_id, a.ac_nm, ad.ad_stno, ad.ad_state, d.sd_stper " &
             "order by h.sh_dt, h.sh_no, h.sh_id, d.sd_stper",
             "f", GstDate(FromDt).Date, "t", GstDate(ToDt).Date, "bc", Trim(Brcod))
@@ -52,7 +52,7 @@ Partial Public Class DBService
             "sum(coalesce(d.sd_amt, 0) - coalesce(d.sd_disamt, 0)) as sd_amt, sum(coalesce(d.sd_cessamt, 0)) as sd_cess, ''::citext as ecomgstn " &
             "from salhead h join saldet d on d.sd_shid = h.sh_id " &
             "left join acmas a on a.ac_cod = h.sh_cucod left join acaddress ad on ad.ad_acid = a.ac_id " &
-            "where h.sh_dt::date between @f and @t and (@bc = '' or h.sh_brcod = @bc) and coalesce(trim(ad.ad_stno), '') = '' " &
+            "where h.sh_dt::date between @f and @t and (@bc = '' or h.sh_brcod = @bc) and coalesce(h.sh_flg, '') <> 'C' and coalesce(trim(ad.ad_stno), '') = '' " &
             "group by 2, 3 order by 2, 3",
             "f", GstDate(FromDt).Date, "t", GstDate(ToDt).Date, "bc", Trim(BRCOD), "sc", Trim(Sc))
     End Function
@@ -71,7 +71,7 @@ Partial Public Class DBService
             "sum(coalesce(d.sd_igstamt, 0)) as igst, sum(coalesce(d.sd_cgstamt, 0)) as cgst, sum(coalesce(d.sd_sgstamt, 0)) as sgst, " &
             "sum(coalesce(d.sd_cessamt, 0)) as cess " &
             "from salhead h join saldet d on d.sd_shid = h.sh_id " &
-            "where h.sh_dt::date between @f and @t and (@bc = '' or h.sh_brcod = @bc) " &
+            "where h.sh_dt::date between @f and @t and (@bc = '' or h.sh_brcod = @bc) and coalesce(h.sh_flg, '') <> 'C' " &
             "and (@opt = 0 or (@opt = 1 and coalesce(d.sd_stper, 0) = 0) or (@opt = 2 and coalesce(d.sd_stper, 0) <> 0)) " &
             "group by 1, 3 order by 1, 3",
             "f", GstDate(FromDt).Date, "t", GstDate(ToDt).Date, "bc", Trim(Brcod), "opt", Opt)
@@ -92,7 +92,7 @@ Partial Public Class DBService
             "max(coalesce(h.sh_amt, 0) - coalesce(h.sh_disamt, 0) + coalesce(h.sh_tax, 0) + coalesce(h.sh_cess, 0) + coalesce(h.sh_coi, 0)) as totinvval " &
             "from salhead h join saldet d on d.sd_shid = h.sh_id " &
             "join acmas a on a.ac_cod = h.sh_cucod join acaddress ad on ad.ad_acid = a.ac_id " &
-            "where h.sh_dt::date = @d and (@bc = '' or h.sh_brcod = @bc) and coalesce(trim(ad.ad_stno), '') <> '' " &
+            "where h.sh_dt::date = @d and (@bc = '' or h.sh_brcod = @bc) and coalesce(h.sh_flg, '') <> 'C' and coalesce(trim(ad.ad_stno), '') <> '' " &
             "and not exists (select 1 from einvoice e where e.ei_billno = h.sh_no and coalesce(e.ei_irn, '') <> '') " &
             "group by h.sh_id, ad.ad_stno, a.ac_nm, ad.ad_ad1, ad.ad_ad2, a.ac_pl, ad.ad_state " &
             "order by h.sh_no",

@@ -38,6 +38,17 @@ Partial Public Class DBService
     End Function
 
     ''' <summary>
+    ''' Product Info's G.P: each sale of product Pmcod (bills not cancelled), by date: SD_DT, sd_no, SD_qty
+    ''' (loose units) and SD_bUN (the line's pack), SALVAL (its value after discount) and RCTVAL (its
+    ''' cost), valued as the GP reports value a line.
+    ''' </summary>
+    Public Function fvGetProGpQuery(ByVal Scon As String, ByVal Pmcod As String, ByVal wusr As String, ByVal wpwd As String) As DataSet
+        Return GetDataSet(Scon, "select d.sd_dt as ""SD_DT"", d.sd_no, d.sd_qty as ""SD_qty"", coalesce(nullif(d.sd_bun, 0), 1) as ""SD_bUN"", " &
+            LineValue & " as ""SALVAL"", " & LineCost & " as ""RCTVAL"" from saldet d join salhead h on h.sh_id = d.sd_shid " &
+            "where d.sd_pc = @pc and coalesce(h.sh_flg, '') <> 'C' order by d.sd_dt, d.sd_id", "pc", Trim(Pmcod))
+    End Function
+
+    ''' <summary>
     ''' The product code that a typed code or barcode stands for: a product code, the product's
     ''' barcode, one of its extra barcodes, or a stock batch's barcode or company barcode (then
     ''' Stid is that batch). A code that is none of these comes back as it was given.

@@ -1076,7 +1076,7 @@ Partial Public Class DBService
     ''' <summary>
     ''' Takes each batch of XS (rows with Stid) that is below zero back towards zero out of the
     ''' product's other batches in branch Brcod that have stock, the oldest first; the product's stock
-    ''' in the branch stays as it was. Returns the message shown.
+    ''' in the branch stays as it was. Returns the message shown, counting the batches that took stock.
     ''' </summary>
     Public Function Updminus(ByVal Brcod As String, ByVal ss As String, ByVal sUser As String, ByVal XS As String, ByVal DT As Date) As String
         Dim N As Integer = 0
@@ -1095,7 +1095,7 @@ Partial Public Class DBService
                         Run(Cn, "update stomas set st_qty = st_qty + @q where st_id = @id", "q", Take, "id", Neg.Rows(0)("st_id"))
                         Need -= Take
                     Next
-                    N += 1
+                    If Need < -CDbl(Neg.Rows(0)("st_qty")) Then N += 1
                 Next
                 Tx.Commit()
             End Using
@@ -1141,7 +1141,7 @@ Partial Public Class DBService
     ''' <summary>
     ''' The suggestion rows of an indent or purchase order: the products of the company (Opt 0,
     ''' PM_CC), supplier (1, PM_SUP), sub group (2, PM_SG) or group (3, PM_IG) Code, or every product
-    ''' (All 1), each with, in packs, its sales of Dtf to Dtt (SQ) and of the current (CMS) and past
+    ''' (All 1), each with, in packs, its sales (cancelled bills left out) of Dtf to Dtt (SQ) and of the current (CMS) and past
     ''' months (LMS1, 2, 3, 6, 12), its stock (stk), the quantity that covers Into days of those sales
     ''' over the stock (QTY), its stock level (qty2), the stock of branch Sup (VST_QTY), its last
     ''' purchase (LPQTY, LPFRQ, LPRT, lpbillno, lpbdt) and the names of its company, sub group, group
@@ -1152,7 +1152,7 @@ Partial Public Class DBService
             ByVal Dtf3 As String, ByVal Dtt3 As String, ByVal Dtf6 As String, ByVal Dtt6 As String, ByVal Dtf12 As String, ByVal Dtt12 As String, ByVal Opt As Integer, ByVal Code As String,
             ByVal AllBr As Boolean) As DataSet
         Dim Sold As Func(Of String, String) = Function(P) "coalesce((select sum(d.sd_qty) from saldet d where d.sd_pc = p.pm_cod and (@allbr or d.sd_brcod = @br) " &
-            "and d.sd_dt::date between @" & P & "f and @" & P & "t), 0) / coalesce(nullif(p.pm_un, 0), 1)"
+            "and d.sd_dt::date between @" & P & "f and @" & P & "t and not exists (select 1 from salhead h where h.sh_id = d.sd_shid and h.sh_flg = 'C')), 0) / coalesce(nullif(p.pm_un, 0), 1)"
         Dim Sql As String = "select x.*, greatest(ceil(x.""SQ"" / @range * @into) - x.stk, 0) as ""QTY"" from (select p.pm_cod as tpm_cod, p.pm_nm as tpm_nm, " &
             "coalesce(nullif(p.pm_un, 0), 1) as tpm_un, " & Sold("s") & " as ""SQ"", " &
             "coalesce((select sum(s.st_qty) from stomas s where s.st_cod = p.pm_cod and (@allbr or s.st_brcod = @br)), 0) / coalesce(nullif(p.pm_un, 0), 1) as stk, 0 as ""TRA"", " &

@@ -212,20 +212,37 @@ Partial Public Class DBService
             "bc", UCase(Trim(Brcod)), "code", Trim(Grcod), "f", StmDate(FromDt))
     End Function
     ' A stock report's movements in branch @bc ("" every branch), in loose units, each with its date:
-    ' the sales and delivery note lines that took stock from a batch (saldet, dcsaldet of
-    ' sql/accounts.Sales.sql; issues, with their value at the selling rate) and the posted stock
-    ' adjustments (adjhead, adjdet of sql/accounts.Purchase.sql; other receipts and other issues).
+    ' the sales (cancelled bills left out) and delivery note lines that took stock from a batch
+    ' (saldet, dcsaldet of sql/accounts.Sales.sql; issues, with their value at the selling rate);
+    ' the GRN lines (rctdet; receipts), a cancelled GRN's lines taken back out; and as other receipts
+    ' and other issues the posted stock adjustments and PDT entries (adjdet, stkentrydet of
+    ' sql/accounts.Purchase.sql), purchase returns (pretdet), sales returns (sretdet) and branch
+    ' transfers out of @bc and into it (tfrdet, the head's sh_cucod the branch it went to).
     Private Const StockMoves As String = "mv as (" &
         "select sd_pc as cod, sd_dt as dt, sd_no::text as vno, 'Sales' as typ, 0::float8 as rct, 0::float8 as othrct, " &
         "coalesce(sd_qty, 0) + coalesce(sd_frq, 0) as iss, 0::float8 as othiss, coalesce(sd_qty, 0) * coalesce(sd_srt, 0) as issval " &
-        "from saldet where coalesce(sd_stid, 0) <> 0 and (@bc = '' or sd_brcod = @bc) " &
+        "from saldet where coalesce(sd_stid, 0) <> 0 and (@bc = '' or sd_brcod = @bc) and not exists (select 1 from salhead where sh_id = sd_shid and sh_flg = 'C') " &
         "union all select sd_pc, sd_dt, sd_no::text, 'Delivery Note', 0, 0, coalesce(sd_qty, 0) + coalesce(sd_frq, 0), 0, coalesce(sd_qty, 0) * coalesce(sd_srt, 0) " &
         "from dcsaldet where coalesce(sd_stid, 0) <> 0 and (@bc = '' or sd_brcod = @bc) " &
         "union all select d.ad_cod, h.ah_dt, h.ah_billno::text, 'Stock Adjustment', 0, " &
         "greatest((d.ad_aqty - d.ad_mqty) * coalesce(nullif(p.pm_un, 0), 1) + d.ad_alqty - d.ad_mlqty, 0), 0, " &
         "greatest(-((d.ad_aqty - d.ad_mqty) * coalesce(nullif(p.pm_un, 0), 1) + d.ad_alqty - d.ad_mlqty), 0), 0 " &
         "from adjhead h join adjdet d on d.ad_vn = h.ah_vn left join promas p on p.pm_cod = d.ad_cod " &
-        "where h.ah_flg = 'Y' and (@bc = '' or h.ah_brcod = @bc))"
+        "where h.ah_flg = 'Y' and (@bc = '' or h.ah_brcod = @bc) " &
+        "union all select d.rd_pc, d.rd_dt, d.rd_grn::text, 'GRN', (d.rd_qty + d.rd_frq + coalesce(s.st_repl, 0)) * coalesce(nullif(d.rd_bun, 0), 1), 0, 0, 0, 0 " &
+        "from rctdet d left join stomas s on s.st_id = d.rd_stid where (@bc = '' or d.rd_brcod = @bc) " &
+        "union all select d.rd_pc, d.rd_dt, d.rd_grn::text, 'GRN Cancel', 0, 0, 0, (d.rd_qty + d.rd_frq) * coalesce(nullif(d.rd_bun, 0), 1), 0 " &
+        "from rctdet d join rcthead h on h.rh_id = d.rd_rhid where h.rh_flg = 'C' and (@bc = '' or d.rd_brcod = @bc) " &
+        "union all select d.rd_pc, d.rd_dt, d.rd_no::text, 'Purchase Return', 0, 0, 0, (d.rd_qty + d.rd_frq) * coalesce(nullif(d.rd_bun, 0), 1), 0 " &
+        "from pretdet d join prethead h on h.rh_id = d.rd_rhid where coalesce(h.rh_flg, '') <> 'C' and (@bc = '' or d.rd_brcod = @bc) " &
+        "union all select sd_pc, sd_dt, sd_no::text, 'Sales Return', 0, coalesce(sd_qty, 0) + coalesce(sd_frq, 0), 0, 0, 0 " &
+        "from sretdet where coalesce(sd_stid, 0) <> 0 and (@bc = '' or sd_brcod = @bc) " &
+        "union all select d.sd_pc, d.sd_dt, d.sd_no::text, 'Branch Transfer Out', 0, 0, 0, coalesce(d.sd_qty, 0) + coalesce(d.sd_frq, 0), 0 " &
+        "from tfrdet d join tfrhead h on h.sh_id = d.sd_shid where coalesce(d.sd_stid, 0) <> 0 and coalesce(h.sh_flg, '') <> 'C' and (@bc = '' or d.sd_brcod = @bc) " &
+        "union all select d.sd_pc, d.sd_dt, d.sd_no::text, 'Branch Transfer In', 0, coalesce(d.sd_qty, 0) + coalesce(d.sd_frq, 0), 0, 0, 0 " &
+        "from tfrdet d join tfrhead h on h.sh_id = d.sd_shid where coalesce(h.sh_flg, '') <> 'C' and (@bc = '' or h.sh_cucod = @bc) " &
+        "union all select d.sd_pc, h.sh_dt, h.sh_vn::text, 'PDT Conversion', 0, greatest(d.sd_qty - d.sd_bqty, 0), 0, greatest(d.sd_bqty - d.sd_qty, 0), 0 " &
+        "from stkentrydet d join stkentry h on h.sh_vn = d.sd_vn and h.sh_brcod = d.sd_brcod where h.sh_uflg = 'Y' and (@bc = '' or h.sh_brcod = @bc))"
 
     ''' <summary>
     ''' The stock statement: per product of the ticked companies, groups or sub groups, in branch Brcod,

@@ -37,12 +37,18 @@ Partial Public Class DBService
     ''' Runs a batch from the client. Procedure definitions (CREATE/ALTER/DROP PROCEDURE) are not
     ''' run: the work of a procedure is done by the web method that the program calls for it. An
     ''' EXEC of a procedure that no web method does is refused. Backup's BACKUP DATABASE is a pg_dump
-    ''' of the catalog (BackupCatalog).
+    ''' of the catalog (BackupCatalog). Group Patch's SET_MAINGC gives each account the main group
+    ''' (ac_maingc) at the top of its group's chain (groupmas gr_und, "" at the top).
     ''' </summary>
     Public Sub Exec(ByVal Wusr As String, ByVal Wpwd As String, ByVal C As String, ByVal S As String)
         If Regex.IsMatch(S, "^\s*(create|alter|drop)\s+proc(edure)?\b", RegexOptions.IgnoreCase) Then Return
         If Regex.IsMatch(S, "^\s*backup\s+database\b", RegexOptions.IgnoreCase) Then BackupCatalog(S) : Return
         Dim M As Match = Regex.Match(S, "^\s*exec(ute)?\s+(\w+)", RegexOptions.IgnoreCase)
+        If M.Success AndAlso UCase(M.Groups(2).Value) = "SET_MAINGC" Then
+            Execute(C, "with recursive t(cod, main) as (select gr_cod, gr_cod from groupmas where coalesce(gr_und, '') = '' " &
+                "union select g.gr_cod, t.main from groupmas g join t on g.gr_und = t.cod) update acmas set ac_maingc = t.main from t where t.cod = acmas.ac_gc")
+            Return
+        End If
         If M.Success Then Throw New NotSupportedException("Procedure " & M.Groups(2).Value & " is not served by this stand-in")
         Using Cn As NpgsqlConnection = Connect(C)
             Run(Cn, ToPg(S))

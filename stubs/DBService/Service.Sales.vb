@@ -134,7 +134,8 @@ Partial Public Class DBService
                             "typ", O.Int("om_typ"), "qty", O.Num("Qty"), "amt", O.Num("Amount"))
                     Next
                     Dim Sl As Integer = 0
-                    ' The sales value of each line goes to its product's sales account.
+                    ' The sales value of each line goes to its product's sales account, its GST to the rate's sales GST
+                    ' accounts (ptxmas tx_sgstac, tx_cgstac, tx_igstac; else the sales account), as a GRN posts its tax.
                     Dim Post As New Dictionary(Of String, Double)(StringComparer.OrdinalIgnoreCase)
                     For Each L As XmlData In Lines
                         Dim Pm As DataTable = Fill(Cn, "select pm_id, pm_cod, pm_nm, coalesce(pm_un, 1) as pm_un, pm_uom, pm_srt, pm_crt, pm_wrt, pm_nrt, pm_hsn, coalesce(pm_saaccod, '') as pm_saaccod " &
@@ -193,7 +194,14 @@ Partial Public Class DBService
                             "cess", L.Num("TRD_CESS"), "cess2", L.Num("TRD_CESS2"), "cessamt", Cess, "cessamt2", Cess2, "hsn", P("pm_hsn"), "dcsdid", CLng(L.Num("TRD_SDID")), "jobid", CLng(L.Num("TRD_JOBID")))
                         Dim Acc As String = CStr(P("pm_saaccod"))
                         If Not Post.ContainsKey(Acc) Then Post(Acc) = 0
-                        Post(Acc) += Totval - Idis + Itax
+                        Post(Acc) += Totval - Idis
+                        Dim Gst As DataRow = Fill(Cn, "select coalesce(nullif(tx_sgstac, ''), @acc::citext), coalesce(nullif(tx_cgstac, ''), @acc::citext), coalesce(nullif(tx_igstac, ''), @acc::citext) " &
+                            "from (select 1) o left join ptxmas on tx_per = @per", "", New Object() {"acc", Acc, "per", Tax}).Tables(0).Rows(0)
+                        For Each G As Object() In {New Object() {Gst(0), Sgst}, New Object() {Gst(1), Cgst}, New Object() {Gst(2), Igst}}
+                            If CDbl(G(1)) = 0 Then Continue For
+                            If Not Post.ContainsKey(CStr(G(0))) Then Post(CStr(G(0))) = 0
+                            Post(CStr(G(0))) += CDbl(G(1))
+                        Next
                     Next
                     ' Delivery notes in the bill are invoiced now.
                     For Each L As XmlData In Lines

@@ -72,6 +72,7 @@ Namespace DevExpress.XtraGrid.Columns
                 Return m_Visible
             End Get
             Set(value As Boolean)
+                If Not value AndAlso m_Visible Then LeaveVisibleOrder()
                 If value AndAlso Not m_Visible AndAlso m_VisibleIndex < 0 AndAlso View IsNot Nothing Then
                     m_VisibleIndex = View.Columns.NextVisibleIndex()
                 End If
@@ -86,11 +87,22 @@ Namespace DevExpress.XtraGrid.Columns
                 Return m_VisibleIndex
             End Get
             Set(value As Integer)
+                If value < 0 AndAlso m_Visible Then LeaveVisibleOrder()
                 m_VisibleIndex = value
                 m_Visible = value >= 0
                 Changed()
             End Set
         End Property
+
+        ''' <summary>A column that is hidden leaves the visible order: the visible columns after it move up one.</summary>
+        Private Sub LeaveVisibleOrder()
+            If View IsNot Nothing AndAlso m_VisibleIndex >= 0 Then
+                For Each c In View.Columns
+                    If c.m_VisibleIndex > m_VisibleIndex Then c.m_VisibleIndex -= 1
+                Next
+            End If
+            m_VisibleIndex = -1
+        End Sub
 
         Public Property Width As Integer
             Get

@@ -64,19 +64,18 @@ Partial Public Class Pquery
         DgvRpt.ReadOnly = True
 
         ' These lookups work only after DataSource is set, since the grid creates its columns when
-        ' it binds. Name matching ignores case, so "no", "Sales" and "AvG.PERCENT" find No, SaleS
-        ' and Avg.Percent.
-        DgvRpt.Columns("no").Width = 200
-        DgvRpt.Columns("Sales").Width = 200
+        ' it binds.
+        DgvRpt.Columns("No").Width = 200
+        DgvRpt.Columns("SaleS").Width = 200
 
-        DgvRpt.Columns("Sales").HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleRight
-        DgvRpt.Columns("Sales").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+        DgvRpt.Columns("SaleS").HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleRight
+        DgvRpt.Columns("SaleS").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
 
         DgvRpt.Columns("Total").HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleRight
         DgvRpt.Columns("Total").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
 
-        DgvRpt.Columns("AvG.PERCENT").HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleRight
-        DgvRpt.Columns("AvG.PERCENT").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+        DgvRpt.Columns("Avg.Percent").HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleRight
+        DgvRpt.Columns("Avg.Percent").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
 
     End Sub
 
