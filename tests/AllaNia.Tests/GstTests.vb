@@ -11,7 +11,7 @@ Public Class GstTests
     End Sub
 
     ''' <summary>A bill to a registered customer (two rates) and one to a walk-in customer, in November
-    ''' (other tests bill on the working date).</summary>
+    ''' (other tests bill on the working date), and a walk-in bill cancelled (flag 'C') that no return counts.</summary>
     Private Shared Sub Seed()
         Sql("delete from einvoice where ei_billno like 'GT%'")
         Sql("update brmas set br_gstn = '32AAAAA0000A1Z5' where br_cod = 'HO'")
@@ -23,6 +23,8 @@ Public Class GstTests
         Sql("insert into saldet (sd_shid, sd_pn, sd_hsn, sd_uom, sd_qty, sd_stper, sd_amt, sd_taxamt, sd_cessamt, sd_igstamt, sd_cgstamt, sd_sgstamt) select sh_id, 'RICE', '1006', 'KGS', 5, 0, 250, 0, 0, 0, 0, 0 from salhead where sh_no = '" & B1 & "'")
         Sql("insert into salhead (sh_no, sh_dt, sh_brcod, sh_cucod, sh_name, sh_typ, sh_amt, sh_disamt, sh_tax, sh_cess, sh_coi) values ('GT2', '2026-11-02', 'HO', 'CASH', 'WALK IN', 0, 210, 10, 36, 0, 0)")
         Sql("insert into saldet (sd_shid, sd_pn, sd_hsn, sd_uom, sd_qty, sd_stper, sd_amt, sd_taxamt, sd_cessamt, sd_igstamt, sd_cgstamt, sd_sgstamt, sd_disamt) select sh_id, 'SOAP', '3401', 'NOS', 2, 18, 210, 36, 0, 0, 18, 18, 10 from salhead where sh_no = 'GT2'")
+        Sql("insert into salhead (sh_no, sh_dt, sh_brcod, sh_cucod, sh_name, sh_typ, sh_amt, sh_tax, sh_flg) values ('GT3', '2026-11-03', 'HO', 'CASH', 'WALK IN', 0, 500, 90, 'C')")
+        Sql("insert into saldet (sd_shid, sd_pn, sd_hsn, sd_uom, sd_qty, sd_stper, sd_amt, sd_taxamt, sd_cgstamt, sd_sgstamt) select sh_id, 'SOAP', '3401', 'NOS', 5, 18, 500, 90, 45, 45 from salhead where sh_no = 'GT3'")
     End Sub
 
     Private Shared Function Open(Of T As {Form, New})(m As Mainform) As T

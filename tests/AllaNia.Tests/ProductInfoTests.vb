@@ -29,4 +29,30 @@ Public Class ProductInfoTests
                    f.Close()
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub G_P_lists_the_products_sales_with_their_profit()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Seed()
+                   Dim Srv As New DBService.DBService With {.Url = m_URL}
+                   For Each s In {"delete from saldet where sd_pc = 'T15Q'", "delete from salhead where sh_no in ('T15G1', 'T15G2')",
+                                  "insert into salhead (sh_no, sh_dt, sh_brcod, sh_amt, sh_flg) values ('T15G1', '2026-08-03', 'HO', 48, ''), ('T15G2', '2026-08-04', 'HO', 24, 'C')",
+                                  "insert into saldet (sd_shid, sd_brcod, sd_no, sd_dt, sd_pc, sd_qty, sd_bun, sd_un, sd_amt, sd_lcost) select sh_id, 'HO', sh_no, sh_dt, 'T15Q', sh_amt / 24, 1, 1, sh_amt, 18 from salhead where sh_no in ('T15G1', 'T15G2')"}
+                       Assert.True(Srv.fbUPDAquery(m_Constring, s, "", ""), s)
+                   Next
+                   Dim f = OpenFrom(Of Pquery)(m.ProductInfoToolStripMenuItem)
+                   f.txtcode.Text = "T15Q"
+                   Call_(f, "txtcode_Validating", f.txtcode, New CancelEventArgs())
+                   f.BtnGp.PerformClick()
+                   Ui.Until(Function() f.DgvRpt.Rows.Count > 0)
+                   Dim r = f.DgvRpt.Rows.Cast(Of DataGridViewRow)().Where(Function(x) Not x.IsNewRow).ToList()
+                   Assert.Single(r)
+                   Assert.Equal("T15G1", CStr(r(0).Cells("No").Value).Trim())
+                   Assert.Equal(48.0, Val(CStr(r(0).Cells("SaleS").Value).Replace(",", "")))
+                   Assert.Equal(12.0, Val(CStr(r(0).Cells("GP").Value).Replace(",", "")))
+                   Assert.Equal(25.0, Val(CStr(r(0).Cells("Avg.Percent").Value)))
+                   f.Close()
+               End Sub)
+    End Sub
 End Class

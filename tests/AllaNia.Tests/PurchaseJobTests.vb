@@ -473,7 +473,9 @@ Public Class PurchaseJobTests
                    Dim m = Admin()
                    Dim Srv As New DBService.DBService With {.Url = m_URL}
                    For Each s In {"delete from stomas where st_cod = 'PS2P6'", "insert into promas (pm_cod, pm_nm, pm_un) select 'PS2P6', 'PS2 COMB', 1 where not exists (select 1 from promas where pm_cod = 'PS2P6')",
-                                  "insert into stomas (st_cod, st_pmid, st_brcod, st_qty, st_rn) select 'PS2P6', pm_id, 'HO', q, r from promas, (values (8.0, 'PS2-A'), (-3.0, 'PS2-B')) v(q, r) where pm_cod = 'PS2P6'"}
+                                  "insert into stomas (st_cod, st_pmid, st_brcod, st_qty, st_rn) select 'PS2P6', pm_id, 'HO', q, r from promas, (values (8.0, 'PS2-A'), (-3.0, 'PS2-B')) v(q, r) where pm_cod = 'PS2P6'",
+                                  "delete from stomas where st_cod = 'PS2P7'", "insert into promas (pm_cod, pm_nm, pm_un) select 'PS2P7', 'PS2 BRUSH', 1 where not exists (select 1 from promas where pm_cod = 'PS2P7')",
+                                  "insert into stomas (st_cod, st_pmid, st_brcod, st_qty, st_rn) select 'PS2P7', pm_id, 'HO', -2, 'PS2-C' from promas where pm_cod = 'PS2P7'"}
                        Assert.True(Srv.fbUPDAquery(m_Constring, s, "", ""), s)
                    Next
                    Dim f = OpenFrom(Of Minus)(m.MinusAdjustmentToolStripMenuItem)
@@ -483,12 +485,15 @@ Public Class PurchaseJobTests
                    Assert.Equal(-3.0, CDbl(row.Cells("Qty").Value))
                    Assert.Equal(5.0, CDbl(row.Cells("Stock").Value))
                    row.Cells("Sel").Value = True
+                   ' A minus batch with no stock to take from is not adjusted, nor counted.
+                   f.DgvMinus.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells("Code").Value) = "PS2P7").Cells("Sel").Value = True
                    Ui.AnswerYes = True
                    Try
                        f.BtnAdjust.PerformClick()
                    Finally
                        Ui.AnswerYes = False
                    End Try
+                   Assert.Equal("1 Batches Adjusted", Ui.LastMessage())
                    Assert.Equal("0", Scalar("select st_qty from stomas where st_cod = 'PS2P6' and st_rn = 'PS2-B'"))
                    Assert.Equal("5", Scalar("select st_qty from stomas where st_cod = 'PS2P6' and st_rn = 'PS2-A'"))
                    Assert.DoesNotContain(f.DgvMinus.Rows.Cast(Of DataGridViewRow)(), Function(r) CStr(r.Cells("Code").Value) = "PS2P6")

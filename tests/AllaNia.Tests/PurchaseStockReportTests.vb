@@ -195,6 +195,35 @@ Public Class PurchaseStockReportTests
     End Sub
 
     <Fact>
+    Public Sub Stock_ledger_shows_a_GRN_and_a_sale_after_the_opening()
+        Sql("delete from saldet where sd_pc = 'P985'; delete from rctdet where rd_pc = 'P985'; delete from rcthead where rh_grn = 'G985'; delete from stomas where st_cod = 'P985'; delete from promas where pm_cod = 'P985'; " &
+            "insert into promas (pm_cod, pm_nm, pm_cc, pm_un) values ('P985','LEDGER GLUE','GEN',1); " &
+            "insert into stomas (st_cod, st_pmid, st_brcod, st_qty, st_prt, st_dt, st_vn, st_tc) select pm_cod, pm_id, 'HO', 7, 5, '2026-06-05', 'G985', 'GR' from promas where pm_cod = 'P985'; " &
+            "insert into rcthead (rh_grn, rh_brcod, rh_dt, rh_sup) values ('G985', 'HO', '2026-06-05', 'S001'); " &
+            "insert into rctdet (rd_rhid, rd_grn, rd_brcod, rd_dt, rd_sno, rd_pc, rd_qty, rd_bun, rd_stid) select rh_id, 'G985', 'HO', '2026-06-05', 1, 'P985', 10, 1, (select st_id from stomas where st_cod = 'P985') from rcthead where rh_grn = 'G985'; " &
+            "insert into saldet (sd_brcod, sd_pc, sd_dt, sd_qty, sd_stid, sd_no, sd_srt) select 'HO', 'P985', '2026-06-10', 3, st_id, 'S-985', 9 from stomas where st_cod = 'P985'")
+        Ui.Run(Sub()
+                   Dim f = OpenLedger()
+                   f.DtpFr.Value = New Date(2026, 6, 1)
+                   f.DtPto.Value = New Date(2026, 6, 30)
+                   f.txtBc.Text = "HO"
+                   f.TxtCode.Text = "P985"
+                   Ui.Messages.Clear()
+                   f.BtnOk.PerformClick()
+                   Ui.Until(Function() f.DgvLed.DataSource IsNot Nothing OrElse Ui.LastMessage() IsNot Nothing)
+                   Assert.True(Ui.LastMessage() Is Nothing, String.Join(" | ", Ui.Messages))
+                   Dim t = CType(f.DgvLed.DataSource, DataTable)
+                   Assert.Equal(3, t.Rows.Count)
+                   Assert.Equal(0.0, CDbl(t.Rows(0)("Balance")))
+                   Assert.Equal("GRN", CStr(t.Rows(1)("Particulars")))
+                   Assert.Equal(10.0, CDbl(t.Rows(1)("Receipts")))
+                   Assert.Equal("S-985", CStr(t.Rows(2)("VouNo")))
+                   Assert.Equal(7.0, CDbl(t.Rows(2)("Balance")))
+                   f.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub Stock_ledger_asks_for_a_product_code()
         Ui.Run(Sub()
                    Dim f = OpenLedger()
@@ -348,6 +377,11 @@ Public Class PurchaseStockReportTests
                    Assert.Equal(18.0, CDbl(t.Rows(0)("SalesValue")))
                    Assert.Equal(8.0, CDbl(t.Rows(0)("ClStock")))
                    Assert.Equal(40.0, CDbl(t.Rows(0)("ClValue")))
+                   ' The product's name shows beside its hidden code and HSN columns.
+                   Dim g = f.GridControl1.Controls.OfType(Of DataGridView)().First()
+                   Ui.Until(Function() g.Rows.Count > 0)
+                   Dim name = g.Columns.Cast(Of DataGridViewColumn)().First(Function(c) c.HeaderText = "Particulars")
+                   Assert.Contains("STMT PEN", g.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(name.Index).FormattedValue)))
                    f.Close()
                End Sub)
     End Sub

@@ -61,6 +61,39 @@ Public Class SalesJobTests
                    Close()
                End Sub)
     End Sub
+    <Fact>
+    Public Sub A_POS_bill_posts_its_GST_to_the_rates_GST_accounts()
+        Ui.Run(Sub()
+                   Dim m = T2.Admin()
+                   Product("S2TAX", 112, 40)
+                   T2.Account("S2CGST", "S2 CGST OUTPUT", "CUL")
+                   T2.Account("S2SGST", "S2 SGST OUTPUT", "CUL")
+                   Dim Srv As New DBService.DBService With {.Url = m_URL}
+                   For Each s In {"update promas set pm_tps = 12 where pm_cod = 'S2TAX'",
+                                  "insert into ptxmas (tx_per, tx_nm, tx_cgstac, tx_sgstac) values (12, 'GST 12', 'S2CGST', 'S2SGST') on conflict (tx_per) do update set tx_cgstac = 'S2CGST', tx_sgstac = 'S2SGST'"}
+                       Assert.True(Srv.fbUPDAquery(m_Constring, s, "", ""), s)
+                   Next
+                   Dim p = Screens.OpenFrom(Of POSNEW)(m.POSBillingToolStripMenuItem)
+                   p.TxtRc.Text = "R01"
+                   p.TxtPc.Text = "S2TAX"
+                   Screens.Validate(p, "TxtPc_Validating")
+                   Screens.Handler(p, "BtnPayCash_Click", p, EventArgs.Empty)
+                   p.TxtCashPaid.Text = Trim(p.Lblnet.Text)
+                   Ui.CloseModalForms = True
+                   Try
+                       Screens.Handler(p, "BtnCashOk_Click", p, EventArgs.Empty)
+                   Finally
+                       Ui.CloseModalForms = False
+                   End Try
+                   Dim d = T2.Q("select h.sh_no, d.sd_amt - d.sd_disamt as txble, d.sd_cgstamt, d.sd_sgstamt from salhead h join saldet d on d.sd_shid = h.sh_id where d.sd_pc = 'S2TAX' order by h.sh_id desc").Rows(0)
+                   Assert.True(CDbl(d("sd_cgstamt")) > 0, "no CGST on the line")
+                   Dim Credit = Function(code As String) CDbl(T2.Q("select coalesce(sum(le_amt), 0) from ledger where le_vtyp = '02' and le_tc = '2' and le_bc = 'HO' and le_rn = '" & CStr(d("sh_no")) & "' and le_cod = '" & code & "'").Rows(0)(0))
+                   Assert.Equal(CDbl(d("txble")), Credit("S2SALES"), 2)
+                   Assert.Equal(CDbl(d("sd_cgstamt")), Credit("S2CGST"), 2)
+                   Assert.Equal(CDbl(d("sd_sgstamt")), Credit("S2SGST"), 2)
+                   Close()
+               End Sub)
+    End Sub
     ''' <summary>Answers the next InputBox with text (a timer finds it once it is shown).</summary>
     Private Shared Sub Answer(text As String)
         Dim t As New System.Windows.Forms.Timer With {.Interval = 100}

@@ -147,4 +147,22 @@ Public Class YearEndTests
                    End Try
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub Group_patch_sets_each_accounts_main_group_from_the_top_of_its_groups()
+        Ui.Run(Sub()
+                   Dim m = T2.Admin()
+                   Try
+                       T2.Account("GPDEB", "GP DEBTOR", "SD")
+                       Exec("update acmas set ac_maingc = '' where ac_cod = 'GPDEB'")
+                       Dim f = OpenFrom(Of Patch)(m.PatchToolStripMenuItem)
+                       Ui.Messages.Clear()
+                       f.Btngrp.PerformClick()
+                       Assert.Equal("Over", Ui.LastMessage())
+                       Assert.Equal("CUA", Scalar("select ac_maingc from acmas where ac_cod = 'GPDEB'"))
+                   Finally
+                       CloseAll()
+                   End Try
+               End Sub)
+    End Sub
 End Class
