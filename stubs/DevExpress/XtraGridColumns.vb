@@ -73,7 +73,7 @@ Namespace DevExpress.XtraGrid.Columns
             End Get
             Set(value As Boolean)
                 If Not value AndAlso m_Visible Then LeaveVisibleOrder()
-                If value AndAlso Not m_Visible AndAlso m_VisibleIndex < 0 AndAlso View IsNot Nothing Then
+                If value AndAlso Not m_Visible AndAlso m_VisibleIndex < 0 AndAlso m_GroupIndex < 0 AndAlso View IsNot Nothing Then
                     m_VisibleIndex = View.Columns.NextVisibleIndex()
                 End If
                 m_Visible = value
@@ -94,7 +94,7 @@ Namespace DevExpress.XtraGrid.Columns
             End Set
         End Property
 
-        ''' <summary>A column that is hidden leaves the visible order: the visible columns after it move up one.</summary>
+        ''' <summary>A column that is hidden or grouped leaves the visible order: the visible columns after it move up one.</summary>
         Private Sub LeaveVisibleOrder()
             If View IsNot Nothing AndAlso m_VisibleIndex >= 0 Then
                 For Each c In View.Columns
@@ -125,6 +125,9 @@ Namespace DevExpress.XtraGrid.Columns
                 Return m_GroupIndex
             End Get
             Set(value As Integer)
+                ' A grouped column shows in the group rows, not among the columns: it leaves the visible order, and comes back at its end.
+                If value >= 0 AndAlso m_GroupIndex < 0 AndAlso m_Visible Then LeaveVisibleOrder()
+                If value < 0 AndAlso m_GroupIndex >= 0 AndAlso m_Visible AndAlso View IsNot Nothing Then m_VisibleIndex = View.Columns.NextVisibleIndex()
                 m_GroupIndex = value
                 Changed()
             End Set
@@ -199,7 +202,7 @@ Namespace DevExpress.XtraGrid.Columns
 
         Friend Function Add(column As GridColumn) As GridColumn
             column.View = m_View
-            If column.Visible AndAlso column.VisibleIndex < 0 Then column.VisibleIndex = NextVisibleIndex()
+            If column.Visible AndAlso column.VisibleIndex < 0 AndAlso column.GroupIndex < 0 Then column.VisibleIndex = NextVisibleIndex()
             m_Items.Add(column)
             m_View?.LayoutChanged()
             Return column
