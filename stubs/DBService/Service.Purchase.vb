@@ -191,7 +191,9 @@ Partial Public Class DBService
 
     ''' <summary>
     ''' The indent DVn of the branch: one row per line, each with the head (RH_ columns, as
-    ''' ClassReordFn reads them), the line (BI_) and the product's name, pack and order level.
+    ''' ClassReordFn reads them), the line (BI_, and as GRN Entry's GET_LPO reads it: RO_PMCOD, RO_QTY,
+    ''' RO_FRQ, RO_RATE, RO_DISPER, RO_RQTY the quantity received, none stored) and the product's name,
+    ''' pack and order level.
     ''' </summary>
     Public Function fvGetINDENT(ByVal sc As String, ByVal DVn As String, ByVal BRCOD As String) As DataSet
         Dim Vn As Integer
@@ -309,14 +311,17 @@ Partial Public Class DBService
 
     ''' <summary>
     ''' The purchase order DVn of the branch: one row per line with the head (RH_ columns, as
-    ''' ClassReordFn reads them), the line (BI_) and the product's name, pack and order level.
+    ''' ClassReordFn reads them), the line (BI_, and as GRN Entry's GET_LPO reads it: RO_PMCOD, RO_QTY,
+    ''' RO_FRQ, RO_RATE, RO_DISPER, RO_RQTY the quantity received, none stored) and the product's name,
+    ''' pack and order level.
     ''' </summary>
     Public Function fvGetTLPO(ByVal sc As String, ByVal DVn As String, ByVal BRCOD As String) As DataSet
         Dim Vn As Integer
         If Not Integer.TryParse(Trim(DVn), Vn) Then Vn = 0
         Return GetDataSet(sc, "select h.bi_vno as rh_vn, h.bi_brcod as rh_bc, h.bi_dt as rh_dt, h.bi_sucod as rh_sucod, h.bi_no as rh_no, " &
             "h.bi_ref as rh_ref, h.bi_cperson as rh_cperson, h.bi_notes as rh_notes, h.bi_flg as rh_flg, h.bi_rem as rh_rem, ac_nm as su_nm, " &
-            "pm_nm, pm_un, pm_stl, d.* from lpohead h join lpodet d on d.bi_vno = h.bi_vno left join promas on pm_cod = d.bi_pmcod " &
+            "pm_nm, pm_un, pm_stl, d.bi_pmcod as ro_pmcod, d.bi_qty as ro_qty, d.bi_frq as ro_frq, d.bi_rt as ro_rate, 0::float8 as ro_rqty, d.bi_disper as ro_disper, " &
+            "d.* from lpohead h join lpodet d on d.bi_vno = h.bi_vno left join promas on pm_cod = d.bi_pmcod " &
             "left join acmas on ac_cod = h.bi_sucod where h.bi_vno = @vn and h.bi_brcod = @br order by d.bi_sno",
             "vn", Vn, "br", Trim(BRCOD))
     End Function

@@ -574,7 +574,7 @@ Partial Public Class DBService
 
     ''' <summary>
     ''' Saves a sales return of CreditNote (Ts: a serialised ClassBilling; Orddet: its lines, rows of
-    ''' TRD_* with TRD_SHID/TRD_SDID the bill line returned), numbered by the branch's br_sretno: the
+    ''' TRD_* with TRD_SDID the bill line returned, its bill in Orderno), numbered by the branch's br_sretno: the
     ''' stock comes back into its stomas rows and the return is posted as a sales return voucher '07'
     ''' (the products' return accounts debited, the party credited). The answer is the return's
     ''' number, or a text starting with Error.
@@ -606,8 +606,8 @@ Partial Public Class DBService
                         Sl += 1
                         Dim V As Double, Q As Double, Acc As String = ""
                         Dim Stid As Long = SalesLine(Cn, "sretdet", Shid, Brcod, Brid, "54", Srno, Rdt, Sl, L, 0, B.Int("Ftyp"), 0, Decpos, V, Q, Acc)
-                        Run(Cn, "update sretdet set sd_salshid = @sh, sd_salsdid = @sd where sd_shid = @id and sd_slno = @sl",
-                            "sh", CLng(L.Num("TRD_SHID")), "sd", CLng(L.Num("TRD_SDID")), "id", Shid, "sl", Sl)
+                        Run(Cn, "update sretdet set sd_salshid = (select s.sd_shid from saldet s where s.sd_id = @sd), sd_salsdid = @sd where sd_shid = @id and sd_slno = @sl",
+                            "sd", CLng(L.Num("TRD_SDID")), "id", Shid, "sl", Sl)
                         If Stid <> 0 Then Run(Cn, "update stomas set st_qty = coalesce(st_qty, 0) + @q where st_id = @id", "q", Q, "id", Stid)
                         If Not Post.ContainsKey(Acc) Then Post(Acc) = 0
                         Post(Acc) += V

@@ -139,6 +139,11 @@ Partial Public Class Billing
                 Next
             Next
             Dim m_OfferGrid As DataRow
+            SetGrid()
+            SpDt.TableName = "Table"
+            SpDt.WriteXml(SrDatas)
+            BilldataFn.GetBILLOFFER(OfferDt2, SrDatas.ToString, Trim(txtBranch.Text))
+            OfferDt3.Rows.Clear()
             For Each C As String In New String() {"Description", "qty", "Amount", "OM_ID", "oe_pmcod", "om_name", "om_pmcod", "om_amt", "om_qty", "om_dis", "om_typ", "oe_qty", "oe_srt"}
                 If Not OfferDt3.Columns.Contains(C) Then OfferDt3.Columns.Add(New DataColumn(C, GetType(String)))
             Next
@@ -201,8 +206,7 @@ Partial Public Class Billing
                         End If
                     Next
                 End If
-                ' OfferDt3 is not cleared here, so each call appends. Values go in by position and
-                ' must follow OfferDt3's column order.
+                ' Values go in by position and must follow OfferDt3's column order.
                 OfferDt3.Rows.Add(OPN, TransformN(Offerqty, 10, 3, True, ""), TransformN(offeramount, 12, Decpos, True, ""),
                               rnull(m_OfferGrid.Item("om_id")), RnullS(m_OfferGrid.Item("oe_pmcod")), RnullS(m_OfferGrid.Item("om_name")), RnullS(m_OfferGrid.Item("om_pmcod")),
                               rnull(m_OfferGrid.Item("om_amt")), rnull(m_OfferGrid.Item("om_qty")), rnull(m_OfferGrid.Item("om_dis")), rnull(m_OfferGrid.Item("om_typ")),

@@ -122,6 +122,8 @@ Partial Public Class CreditNote
             KtFlex1.TextMatrix(KtFlex1.Rows - 1, 25) = rnull(dr("SD_QTY")) + rnull(dr("SD_FRQ"))
             KtFlex1.TextMatrix(KtFlex1.Rows - 1, 26) = RnullS(dr("SD_UOM"))
             KtFlex1.TextMatrix(KtFlex1.Rows - 1, 27) = TransformN(rnull(dr("SD_promodisper")), 12, m_IDecpos, True)
+            ' The bill's line, sent as TRD_SDID, ties the return to it.
+            KtFlex1.TextMatrix(KtFlex1.Rows - 1, 29) = rnull(dr("sd_id"))
             KtFlex1.Rows = KtFlex1.Rows + 1
 
         Next

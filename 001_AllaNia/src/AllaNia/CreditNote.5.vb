@@ -234,7 +234,7 @@ Partial Public Class CreditNote
         Billdata.Ship2 = ""
         Billdata.Ship3 = ""
         Billdata.Ship4 = ""
-        Billdata.Orderno = ""
+        Billdata.Orderno = Trim(txtorderno.Text)
         Billdata.Addless = 0
         ' The date is sent as yyyy-MM-dd whatever the screen format is.
         Billdata.Orderdate = Format(DtpOrdt.Value, "yyyy-MM-dd")

@@ -657,7 +657,11 @@ Partial Public Class POSNEW
     End Sub
 
     Private Sub BtnCardOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnCardOk.Click
-        ' The card panel's Print saves the bill through the same path as the cash panel.
+        ' The card panel's Print records the bill's amount as one card line (code "C", as the held
+        ' bill's card), then saves the bill through the same path as the cash panel.
+        LblBillamt.Text = LblBillamtCard.Text
+        Paydt = DgvPay.DataSource
+        Paydt.Rows.Add("C", "CARD", TransformN(Val(LblBillamtCard.Text), 10, m_IDecpos, True), TransformN(1, 5, 0, True), TransformN(Val(LblBillamtCard.Text), 10, m_IDecpos, True), "")
         Calc_PayTotal()
         BtnCashOk_Click(Me, e)
     End Sub

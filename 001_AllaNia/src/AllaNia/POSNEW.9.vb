@@ -349,6 +349,16 @@ Partial Public Class POSNEW
       TxtCreditAmt.Focus()
       Exit Sub
     End If
+    ' The credit becomes a pay line under the customer's code, and the customer the bill's, as the
+    ' held bill's credit does (CmdPrintHd); the amount box is emptied so it is not counted twice.
+    If Val(TxtCreditAmt.Text) <> 0 Then
+      TxtCrCode.Text = Trim(TxtCreditCode.Text)
+      LblCrcode.Text = LblCreditcode.Text
+      Paydt = DgvPay.DataSource
+      Paydt.Rows.Add(Trim(TxtCreditCode.Text), Trim(Replace(LblCreditcode.Text, "'", "`")), TransformN(Val(TxtCreditAmt.Text), 10, m_IDecpos, True), TransformN(1, 5, 0, True), TransformN(Val(TxtCreditAmt.Text), 10, m_IDecpos, True), "")
+      TxtCreditAmt.Text = ""
+      Calc_PayTotal()
+    End If
     GrpCredit.Visible = False
     BtnCashOk.Focus()
   End Sub
