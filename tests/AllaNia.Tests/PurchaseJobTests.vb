@@ -614,4 +614,42 @@ Public Class PurchaseJobTests
                    f.Close()
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub A_GRN_is_made_from_a_pending_purchase_order()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Seed()
+                   Dim Srv As New DBService.DBService With {.Url = m_URL}
+                   For Each s In {"delete from lpodet where bi_vno = 9701; delete from lpohead where bi_vno = 9701",
+                                  "insert into lpohead (bi_vno, bi_brcod, bi_dt, bi_sucod, bi_flg) values (9701, 'HO', now(), 'PS2SUP', 'N')",
+                                  "insert into lpodet (bi_vno, bi_sno, bi_pmcod, bi_qty, bi_frq, bi_rt, bi_disper) values (9701, 1, 'PS2P1', 7, 0, 8, 0)"}
+                       Assert.True(Srv.fbUPDAquery(m_Constring, s, "", ""), s)
+                   Next
+                   Dim f = OpenFrom(Of Purchase)(m.GRNEntryToolStripMenuItem)
+                   f.txtSupCode.Text = "PS2SUP"
+                   Validate(f, "txtSupCode_Validating")
+                   f.txtBillNo.Text = "PS2-L" & (Date.Now.Ticks Mod 100000000)
+                   f.TxtOrdno.Focus()
+                   f.TxtOrdno.Text = "9701"
+                   f.SelectNextControl(f.TxtOrdno, True, True, True, True)
+                   Application.DoEvents()
+                   f.BtnReorder.PerformClick()
+                   f.BtnToFlex2.PerformClick()
+                   f.BtnLpoCon.PerformClick()
+                   Assert.Equal("PS2P1", f.KtFlex1.get_TextMatrix(1, 1))
+                   Assert.Equal(7.0, Val(f.KtFlex1.get_TextMatrix(1, 4)))
+                   Assert.Equal(56.0, Val(f.LblNet.Text))
+                   Ui.AnswerYes = True
+                   Try
+                       f.BtnUpdate.PerformClick()
+                   Finally
+                       Ui.AnswerYes = False
+                   End Try
+                   Dim grn = f.LblGrn.Text
+                   Assert.False(String.IsNullOrEmpty(grn), String.Join(" | ", Ui.Messages))
+                   Assert.Equal("7", Scalar("select sum(st_qty) from stomas where st_cod = 'PS2P1' and st_vn = '" & grn & "' and st_brcod = 'HO'"))
+                   f.Close()
+               End Sub)
+    End Sub
 End Class

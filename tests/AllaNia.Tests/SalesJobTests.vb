@@ -341,4 +341,131 @@ Public Class SalesJobTests
                    Close()
                End Sub)
     End Sub
+
+    ''' <summary>Types text into box and leaves it as Tab does, so its Validating runs.</summary>
+    Private Shared Sub Type(box As Control, text As String)
+        box.Focus()
+        box.Text = text
+        box.FindForm().SelectNextControl(box, True, True, True, True)
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>Opens Billing from its menu for salesman R01 and customer cus, and types the lines
+    ''' (code, qty) into its grid.</summary>
+    Private Shared Function BillingOf(m As Mainform, cus As String, ParamArray lines() As Object) As Billing
+        m.BillingToolStripMenuItem.PerformClick()
+        Dim b = m.MdiChildren.OfType(Of Billing)().Last()
+        b.TxtRc.Text = "R01"
+        Type(b.TxtCrCode, cus)
+        For i = 0 To lines.Length - 1 Step 2
+            T2.Cell(b.KtFlex1, i \ 2 + 1, 1, CStr(lines(i)))
+            T2.Cell(b.KtFlex1, i \ 2 + 1, 3, CStr(lines(i + 1)))
+        Next
+        Return b
+    End Function
+
+    <Fact>
+    Public Sub A_Billing_cash_bill_of_two_products_takes_their_stock_and_posts_the_cash()
+        Ui.Run(Sub()
+                   Dim m = T2.Admin()
+                   Product("S2BA", 10, 30)
+                   Product("S2BB", 4, 30)
+                   Dim a = Stock("S2BA"), bb = Stock("S2BB")
+                   Dim b = BillingOf(m, "CASH", "S2BA", 2, "S2BB", 5)
+                   Assert.Equal(40.0, Val(b.LblNet.Text))
+                   b.ChkPrint.Checked = False
+                   Ui.CloseModalForms = True
+                   Try
+                       b.BtnPrint.PerformClick()
+                   Finally
+                       Ui.CloseModalForms = False
+                   End Try
+                   Assert.Equal(a - 2, Stock("S2BA"))
+                   Assert.Equal(bb - 5, Stock("S2BB"))
+                   Dim no = Screens.Scalar("select h.sh_no from salhead h join saldet d on d.sd_shid = h.sh_id where d.sd_pc = 'S2BB' order by h.sh_id desc")
+                   Assert.Equal("40", Screens.Scalar("select le_amt from ledger where le_vtyp = '02' and le_rn = '" & no & "' and le_cod = 'CASH' and le_tc = '1'"))
+                   Assert.Equal("40", Screens.Scalar("select le_amt from ledger where le_vtyp = '02' and le_rn = '" & no & "' and le_cod = 'S2SALES' and le_tc = '2'"))
+                   Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub An_offer_on_a_product_is_listed_once_on_a_Billing_bill()
+        Ui.Run(Sub()
+                   Dim m = T2.Admin()
+                   Product("S2BO", 20, 30)
+                   Dim Srv As New DBService.DBService With {.Url = m_URL}
+                   For Each s In {"insert into offermas (om_name, om_typ, om_ptyp, om_pmcod, om_qty, om_amt, om_dis, om_dtf, om_dtt) select 'S2 BOFFER', 0, 0, '', 0, 5, 0, current_date - 1, current_date + 1 where not exists (select 1 from offermas where om_name = 'S2 BOFFER')",
+                                  "insert into offerlink (ol_omid, ol_typ, ol_code, ol_name) select om_id, 0, 'S2BO', 'ITEM S2BO' from offermas where om_name = 'S2 BOFFER' and not exists (select 1 from offerlink where ol_code = 'S2BO')"}
+                       Assert.True(Srv.fbUPDAquery(m_InvConstring, s, "", ""), s)
+                   Next
+                   Dim b = BillingOf(m, "C001", "S2BO", 3)
+                   Dim offers = CType(b.DgvOffer.DataSource, DataTable)
+                   Assert.Equal(1, offers.Rows.Count)
+                   Assert.Equal("S2 BOFFER", CStr(offers.Rows(0)("om_name")))
+                   Assert.Equal(5.0, Val(offers.Rows(0)("Amount")))
+                   Close()
+               End Sub)
+    End Sub
+
+    ''' <summary>Opens POS Billing on an open counter and scans one piece of code.</summary>
+    Private Shared Function PosOf(m As Mainform, code As String) As POSNEW
+        Dim c As New CounterOpen()
+        c.Show()
+        c.TxtOpb.Text = "100"
+        c.BtnOpen.PerformClick()
+        Ui.Until(Function() c.IsDisposed)
+        Dim p = Screens.OpenFrom(Of POSNEW)(m.POSBillingToolStripMenuItem)
+        p.TxtRc.Text = "R01"
+        Type(p.TxtPc, code)
+        Return p
+    End Function
+
+    <Fact>
+    Public Sub A_POS_credit_sale_is_saved_to_its_customer_and_debits_him()
+        Ui.Run(Sub()
+                   Dim m = T2.Admin()
+                   Product("S2PC", 25, 30)
+                   Dim p = PosOf(m, "S2PC")
+                   Assert.Equal(25.0, Val(p.Lblnet.Text))
+                   p.BtnPayOther.PerformClick()
+                   p.BtnCredit.PerformClick()
+                   Type(p.TxtCreditCode, "C001")
+                   p.TxtCreditAmt.Focus()
+                   Assert.Equal(25.0, Val(p.TxtCreditAmt.Text))
+                   p.BtnCreditOk.PerformClick()
+                   Ui.CloseModalForms = True
+                   Try
+                       p.BtnCashOk.PerformClick()
+                   Finally
+                       Ui.CloseModalForms = False
+                   End Try
+                   Dim bill = T2.Q("select h.sh_no, h.sh_cucod, h.sh_cramt from salhead h join saldet d on d.sd_shid = h.sh_id where d.sd_pc = 'S2PC' order by h.sh_id desc").Rows(0)
+                   Assert.Equal("C001", CStr(bill("sh_cucod")))
+                   Assert.Equal(25.0, CDbl(bill("sh_cramt")))
+                   Assert.Equal("25", Screens.Scalar("select le_amt from ledger where le_vtyp = '02' and le_rn = '" & CStr(bill("sh_no")) & "' and le_cod = 'C001' and le_tc = '1'"))
+                   Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub A_POS_card_sale_is_saved_with_its_card_payment()
+        Ui.Run(Sub()
+                   Dim m = T2.Admin()
+                   T2.Account("C", "CARD", "BA")
+                   Product("S2PD", 30, 30)
+                   Dim p = PosOf(m, "S2PD")
+                   p.BtnPayCard.PerformClick()
+                   Ui.CloseModalForms = True
+                   Try
+                       p.BtnCardOk.PerformClick()
+                   Finally
+                       Ui.CloseModalForms = False
+                   End Try
+                   Dim no = Screens.Scalar("select h.sh_no from salhead h join saldet d on d.sd_shid = h.sh_id where d.sd_pc = 'S2PD' order by h.sh_id desc")
+                   Assert.Equal("30", Screens.Scalar("select c.cr_amt from credit c join salhead h on h.sh_id = c.cr_shid where h.sh_no = '" & no & "' and h.sh_brcod = 'HO' and c.cr_cod = 'C'"))
+                   Assert.Equal("30", Screens.Scalar("select le_amt from ledger where le_vtyp = '02' and le_rn = '" & no & "' and le_cod = 'C' and le_tc = '1'"))
+                   Close()
+               End Sub)
+    End Sub
 End Class

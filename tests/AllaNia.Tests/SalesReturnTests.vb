@@ -138,4 +138,51 @@ Public Class SalesReturnTests
                    Close()
                End Sub)
     End Sub
+
+    ''' <summary>Types text into box and leaves it as Tab does, so its Validating runs.</summary>
+    Private Shared Sub Type(box As Control, text As String)
+        box.Focus()
+        box.Text = text
+        box.FindForm().SelectNextControl(box, True, True, True, True)
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>Sales Return of bill no to C001: its lines recalled with the bill button, qty typed
+    ''' into the first line, saved with the print button.</summary>
+    Private Shared Sub ReturnOf(m As Mainform, no As String, qty As Integer)
+        Dim c = Screens.OpenFrom(Of CreditNote)(m.SalesReturnToolStripMenuItem)
+        Type(c.TxtCrCode, "C001")
+        c.TxtRc.Text = "R01"
+        c.txtorderno.Text = no
+        c.BtnSrt.PerformClick()
+        T2.Cell(c.KtFlex1, 1, 3, CStr(qty))
+        Ui.CloseModalForms = True
+        Try
+            c.BtnPrint.PerformClick()
+        Finally
+            Ui.CloseModalForms = False
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub A_sales_return_is_tied_to_its_bill_so_the_bill_is_not_returned_twice()
+        Ui.Run(Sub()
+                   Dim m = T2.Admin()
+                   Product("S3SB", 10, 20)
+                   Dim b As New ClassBilling With {.Billtype = 0, .Brcod = "HO", .Crcode = "C001", .Rc = "R01", .Tot = 30, .Netamt = 30, .BillDate = m_Date,
+                                                   .Orddet = "<NewDataSet><Table><TRD_PC>S3SB</TRD_PC><TRD_QTY>3</TRD_QTY><TRD_BUN>1</TRD_BUN><TRD_SRT>10</TRD_SRT></Table></NewDataSet>",
+                                                   .Paydet = "<NewDataSet><Table><PAY_COD>C001</PAY_COD><PAY_RATE>30</PAY_RATE><PAY_QTY>1</PAY_QTY><PAY_AMT>30</PAY_AMT></Table></NewDataSet>"}
+                   Dim msg As String = ""
+                   Call New ClassBillingFn().UpdateOFFERBill(b, msg)
+                   Assert.True(b.Billno <> "", msg)
+                   Dim was = Stock("S3SB")
+                   ReturnOf(m, b.Billno, 1)
+                   Assert.Equal(was + 1, Stock("S3SB"))
+                   Assert.Equal(b.Billno, Screens.Scalar("select h.sh_ordno from srethead h join sretdet d on d.sd_shid = h.sh_id where d.sd_pc = 'S3SB' order by h.sh_id desc"))
+                   ReturnOf(m, b.Billno, 3)
+                   Assert.Equal("Qty is more than sales qty for ITEM S3SB ", Ui.LastMessage())
+                   Assert.Equal(was + 1, Stock("S3SB"))
+                   Close()
+               End Sub)
+    End Sub
 End Class
