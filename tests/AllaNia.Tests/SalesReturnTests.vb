@@ -147,10 +147,9 @@ Public Class SalesReturnTests
         Application.DoEvents()
     End Sub
 
-    ''' <summary>Sales Return of bill no to C001: its lines recalled with the bill button, qty typed
+    ''' <summary>Sales Return c of bill no to C001: its lines recalled with the bill button, qty typed
     ''' into the first line, saved with the print button.</summary>
-    Private Shared Sub ReturnOf(m As Mainform, no As String, qty As Integer)
-        Dim c = Screens.OpenFrom(Of CreditNote)(m.SalesReturnToolStripMenuItem)
+    Private Shared Sub ReturnOf(c As CreditNote, no As String, qty As Integer)
         Type(c.TxtCrCode, "C001")
         c.TxtRc.Text = "R01"
         c.txtorderno.Text = no
@@ -176,11 +175,12 @@ Public Class SalesReturnTests
                    Call New ClassBillingFn().UpdateOFFERBill(b, msg)
                    Assert.True(b.Billno <> "", msg)
                    Dim was = Stock("S3SB")
-                   ReturnOf(m, b.Billno, 1)
+                   Dim c = Screens.OpenFrom(Of CreditNote)(m.SalesReturnToolStripMenuItem)
+                   ReturnOf(c, b.Billno, 1)
                    Assert.Equal(was + 1, Stock("S3SB"))
                    Assert.Equal(b.Billno, Screens.Scalar("select h.sh_ordno from srethead h join sretdet d on d.sd_shid = h.sh_id where d.sd_pc = 'S3SB' order by h.sh_id desc"))
-                   ReturnOf(m, b.Billno, 3)
-                   Assert.Equal("Qty is more than sales qty for ITEM S3SB ", Ui.LastMessage())
+                   ReturnOf(c, b.Billno, 3)
+                   Assert.Equal("Qty is more than sales qty for ITEM S3SB", Ui.LastMessage())
                    Assert.Equal(was + 1, Stock("S3SB"))
                    Close()
                End Sub)

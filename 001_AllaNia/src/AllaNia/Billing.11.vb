@@ -825,6 +825,8 @@ Nxtd:
         Next
         LblStock.Text = TransformN(Tstock, 8, 0, True, "")
         LblStock.Tag = TUstock
+        ' The line's column 32 holds the stock its quantity is checked against (Packdisplay).
+        KtFlex1.TextMatrix(KtFlex1.Row, 32) = TUstock
 
         DgStock.EnableHeadersVisualStyles = False
         DgStock.ColumnHeadersDefaultCellStyle.BackColor = Color.SteelBlue
