@@ -191,9 +191,7 @@ Partial Public Class DBService
 
     ''' <summary>
     ''' The indent DVn of the branch: one row per line, each with the head (RH_ columns, as
-    ''' ClassReordFn reads them), the line (BI_, and as GRN Entry's GET_LPO reads it: RO_PMCOD, RO_QTY,
-    ''' RO_FRQ, RO_RATE, RO_DISPER, RO_RQTY the quantity received, none stored) and the product's name,
-    ''' pack and order level.
+    ''' ClassReordFn reads them), the line (BI_) and the product's name, pack and order level.
     ''' </summary>
     Public Function fvGetINDENT(ByVal sc As String, ByVal DVn As String, ByVal BRCOD As String) As DataSet
         Dim Vn As Integer
