@@ -632,13 +632,14 @@ Public Class PurchaseJobTests
                        Assert.True(Srv.fbUPDAquery(m_Constring, s, "", ""), s)
                    Next
                    Dim f = OpenFrom(Of Purchase)(m.GRNEntryToolStripMenuItem)
-                   f.txtSupCode.Text = "PS2SUP"
-                   Validate(f, "txtSupCode_Validating")
-                   f.txtBillNo.Text = "PS2-L" & (Date.Now.Ticks Mod 100000000)
-                   f.TxtOrdno.Focus()
-                   f.TxtOrdno.Text = "9701"
-                   f.SelectNextControl(f.TxtOrdno, True, True, True, True)
-                   Application.DoEvents()
+                   For Each b In {New KeyValuePair(Of TextBox, String)(f.txtSupCode, "PS2SUP"), New KeyValuePair(Of TextBox, String)(f.txtBillNo, "PS2-L" & (Date.Now.Ticks Mod 100000000)),
+                                  New KeyValuePair(Of TextBox, String)(f.TxtOrdno, "9701")}
+                       ' Typed and left as Tab leaves it.
+                       b.Key.Focus()
+                       b.Key.Text = b.Value
+                       f.SelectNextControl(b.Key, True, True, True, True)
+                       Application.DoEvents()
+                   Next
                    f.BtnReorder.PerformClick()
                    f.BtnToFlex2.PerformClick()
                    f.BtnLpoCon.PerformClick()
