@@ -230,7 +230,7 @@ Public Class BRBSHEET
         PivotGridControl1.Refresh()
     End Sub
 
-    Private Sub MskDtf_ValueChanged(sender As Object, e As EventArgs)
+    Private Sub MskDtf_ValueChanged(sender As Object, e As EventArgs) Handles MskDtf.ValueChanged
 
     End Sub
 

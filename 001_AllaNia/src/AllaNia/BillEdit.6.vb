@@ -115,7 +115,7 @@ Partial Public Class BillEdit
     End Sub
 
 
-    Private Sub TxtCrCode_TextChanged(sender As Object, e As EventArgs)
+    Private Sub TxtCrCode_TextChanged(sender As Object, e As EventArgs) Handles TxtCrCode.TextChanged
     End Sub
 
     Private Sub ListHold_KeyDown(sender As Object, e As KeyEventArgs) Handles ListHold.KeyDown
@@ -203,15 +203,15 @@ Partial Public Class BillEdit
         End If
     End Sub
 
-    Private Sub lblOffer_GotFocus(sender As Object, e As EventArgs)
+    Private Sub lblOffer_GotFocus(sender As Object, e As EventArgs) Handles lblOffer.GotFocus
         lblOffer.SelectAll()
     End Sub
 
-    Private Sub lblOffer_LostFocus(sender As Object, e As EventArgs)
+    Private Sub lblOffer_LostFocus(sender As Object, e As EventArgs) Handles lblOffer.LostFocus
         Call Calc_Total()
     End Sub
 
-    Private Sub lblOffer_TextChanged(sender As Object, e As EventArgs)
+    Private Sub lblOffer_TextChanged(sender As Object, e As EventArgs) Handles lblOffer.TextChanged
 
     End Sub
 
@@ -284,7 +284,7 @@ Partial Public Class BillEdit
         End With
     End Sub
 
-    Private Sub txtBranch_TextChanged(sender As Object, e As EventArgs)
+    Private Sub txtBranch_TextChanged(sender As Object, e As EventArgs) Handles txtBranch.TextChanged
 
     End Sub
 
@@ -306,7 +306,7 @@ Partial Public Class BillEdit
 
     End Sub
 
-    Private Sub PanelMain_Paint(sender As Object, e As PaintEventArgs)
+    Private Sub PanelMain_Paint(sender As Object, e As PaintEventArgs) Handles PanelMain.Paint
 
     End Sub
 
@@ -328,7 +328,7 @@ Partial Public Class BillEdit
         End Try
     End Sub
 
-    Private Sub TxtBillno_TextChanged(sender As Object, e As EventArgs)
+    Private Sub TxtBillno_TextChanged(sender As Object, e As EventArgs) Handles TxtBillno.TextChanged
 
     End Sub
 

@@ -309,7 +309,7 @@ cloop:
             LblRc.Text = RepData.CRM_NM
         End If
     End Sub
-    Private Sub txtBranch_GiveFeedback(sender As Object, e As GiveFeedbackEventArgs)
+    Private Sub txtBranch_GiveFeedback(sender As Object, e As GiveFeedbackEventArgs) Handles txtBranch.GiveFeedback
     End Sub
     Private Sub txtBranch_KeyDown(sender As Object, e As KeyEventArgs) Handles txtBranch.KeyDown
 

@@ -106,7 +106,7 @@ Partial Public Class Billing
             End If
         End If
     End Sub
-    Private Sub KtFlex1_KtValidate(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub KtFlex1_KtValidate(ByVal sender As Object, ByVal e As System.EventArgs) Handles KtFlex1.KtValidate
         Dim dt As New DataTable
         If KtFlex1.Col = 1 Then
             ' A lone "." in the code column ends entry and moves focus to Save.

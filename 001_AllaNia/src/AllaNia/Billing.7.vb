@@ -103,7 +103,7 @@ Partial Public Class Billing
 #End Region
 
 
-    Private Sub KtFlex1_RowColChange(sender As System.Object, e As System.EventArgs)
+    Private Sub KtFlex1_RowColChange(sender As System.Object, e As System.EventArgs) Handles KtFlex1.RowColChange
         ' The cursor cannot move past the code column until the row has a product code.
         If KtFlex1.Col >= 1 And Len(Trim(RnullS(KtFlex1.TextMatrix(KtFlex1.Row, 1)))) = 0 Then KtFlex1.Col = 1
         ' m_globalPmcod is updated only from a non-blank code, so it keeps the last product code

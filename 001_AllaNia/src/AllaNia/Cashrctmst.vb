@@ -54,7 +54,7 @@ Public Class CashRctMST
         mousey = Windows.Forms.Cursor.Position.Y - Me.Top
     End Sub
 
-    Private Sub PnlHeader_MouseMove(sender As Object, e As MouseEventArgs)
+    Private Sub PnlHeader_MouseMove(sender As Object, e As MouseEventArgs) Handles PnlHeader.MouseMove
         If drag Then
             Me.Left = Windows.Forms.Cursor.Position.X - mousex
             Me.Top = Windows.Forms.Cursor.Position.Y - mousey
@@ -62,7 +62,7 @@ Public Class CashRctMST
     End Sub
 
 
-    Private Sub PnlHeader_MouseUp(sender As Object, e As MouseEventArgs)
+    Private Sub PnlHeader_MouseUp(sender As Object, e As MouseEventArgs) Handles PnlHeader.MouseUp
         drag = False
     End Sub
 

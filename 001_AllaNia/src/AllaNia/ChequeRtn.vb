@@ -21,13 +21,13 @@ Public Class ChequeRtn
         mousex = Windows.Forms.Cursor.Position.X - Me.Left
         mousey = Windows.Forms.Cursor.Position.Y - Me.Top
     End Sub
-    Private Sub PnlHeader_MouseMove(sender As Object, e As MouseEventArgs)
+    Private Sub PnlHeader_MouseMove(sender As Object, e As MouseEventArgs) Handles PnlHeader.MouseMove
         If drag Then
             Me.Left = Windows.Forms.Cursor.Position.X - mousex
             Me.Top = Windows.Forms.Cursor.Position.Y - mousey
         End If
     End Sub
-    Private Sub PnlHeader_MouseUp(sender As Object, e As MouseEventArgs)
+    Private Sub PnlHeader_MouseUp(sender As Object, e As MouseEventArgs) Handles PnlHeader.MouseUp
         drag = False
     End Sub
     Private Sub Ctrl_Enter(sender As Object, e As EventArgs)

@@ -6,7 +6,7 @@ Partial Public Class Contravou
     ''' Dispatches on the edited column: 5 recalculates the total, 9 checks the profit centre, 3 the
     ''' branch and 1 the account.
     ''' </summary>
-    Private Sub KtFlex1_KtValidate(sender As System.Object, e As System.EventArgs)
+    Private Sub KtFlex1_KtValidate(sender As System.Object, e As System.EventArgs) Handles KtFlex1.KtValidate
         Dim dtx As New DataTable
         Dim Str As String
 
@@ -121,7 +121,7 @@ Partial Public Class Contravou
         End If
     End Sub
 
-    Private Sub KtFlex1_RowColChange(sender As System.Object, e As System.EventArgs)
+    Private Sub KtFlex1_RowColChange(sender As System.Object, e As System.EventArgs) Handles KtFlex1.RowColChange
         ' Keeps the cursor in column 1 until an account is entered, then in column 3 until a
         ' branch is entered.
         If KtFlex1.Col >= 1 And Len(Trim(RnullS(KtFlex1.TextMatrix(KtFlex1.Row, 1)))) = 0 Then KtFlex1.Col = 1

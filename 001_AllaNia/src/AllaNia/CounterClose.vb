@@ -191,11 +191,11 @@ Public Class CounterClose
         Load_Details()
     End Sub
 
-    Private Sub Label6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Label6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Label6.Click
 
     End Sub
 
-    Private Sub TxtTfr_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TxtTfr_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtTfr.TextChanged
         Calc_Total()
     End Sub
 

@@ -4,13 +4,13 @@ Partial Public Class CreditNote
 
     Friend WithEvents KtFlex1 As AxProject1.AxKtFlex
 
-    Private Sub KtFlex1_RowColChange(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub KtFlex1_RowColChange(ByVal sender As Object, ByVal e As System.EventArgs) Handles KtFlex1.RowColChange
         ' Until a product code is entered in column 1 of the current row, the cursor is forced
         ' back to column 1, so other columns cannot be edited.
         If KtFlex1.Col >= 1 And Len(Trim(RnullS(KtFlex1.TextMatrix(KtFlex1.Row, 1)))) = 0 Then KtFlex1.Col = 1
     End Sub
 
-    Private Sub TxtCno_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TxtCno_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtCno.TextChanged
 
     End Sub
 
@@ -19,13 +19,13 @@ Partial Public Class CreditNote
     End Sub
 
    
-    Private Sub Txtaccod_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub Txtaccod_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Txtaccod.KeyDown
         If e.KeyCode = Keys.F3 Then
             m_SrchAcmas(Me.Txtaccod, "(ac_untyp='CA' or ac_untyp='BA' or ac_untyp='SD')")
         End If
     End Sub
 
-    Private Sub Txtaccod_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+    Private Sub Txtaccod_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Txtaccod.Validating
         With Me.Txtaccod
             ' Validation is skipped when focus moves to one of the form's buttons, so the user can
             ' cancel or leave with an invalid account code.
@@ -56,7 +56,7 @@ Partial Public Class CreditNote
         End With
     End Sub
 
-    Private Sub KtFlex1_KeyUpEvent(ByVal sender As Object, ByVal e As AxProject1.__KtFlex_KeyUpEvent)
+    Private Sub KtFlex1_KeyUpEvent(ByVal sender As Object, ByVal e As AxProject1.__KtFlex_KeyUpEvent) Handles KtFlex1.KeyUpEvent
     End Sub
 
     Private Sub TxtCrCode_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtCrCode.TextChanged
@@ -139,18 +139,18 @@ Partial Public Class CreditNote
     End Sub
 
  
-    Private Sub TxtIdisamt_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TxtIdisamt_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtIdisamt.TextChanged
 
     End Sub
 
-    Private Sub TxtIdisamt_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+    Private Sub TxtIdisamt_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtIdisamt.Validating
         ' The amount is converted to a percentage of the total. For example, 50 on a total of 1000
         ' sets 5. Both values must be nonzero, so dividing by zero cannot happen here.
         If Val(TxtIdisamt.Text) <> 0 And Val(Lbltot.Text) <> 0 Then TxtDisper.Text = Val(TxtIdisamt.Text) / Val(Lbltot.Text) * 100 : Call Calc_Total()
     End Sub
 
    
-    Private Sub TxtMob_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+    Private Sub TxtMob_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtMob.Validating
         ' The lookup runs only when customer loyalty is enabled. If no card is found, the Tag
         ' keeps its previous value.
         If Sysc.CusLoylty = 1 Then

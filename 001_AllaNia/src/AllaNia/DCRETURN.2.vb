@@ -644,7 +644,7 @@ Partial Public Class DCReturn
 
     End Sub
 
-    Private Sub TxtCno_Validating(sender As Object, e As CancelEventArgs)
+    Private Sub TxtCno_Validating(sender As Object, e As CancelEventArgs) Handles TxtCno.Validating
 
     End Sub
 

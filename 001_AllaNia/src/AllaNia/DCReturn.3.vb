@@ -476,7 +476,7 @@ Partial Public Class DCReturn
 
     End Sub
 
-    Private Sub KtFlex1_KeyUpEvent(ByVal sender As System.Object, ByVal e As AxProject1.__KtFlex_KeyUpEvent)
+    Private Sub KtFlex1_KeyUpEvent(ByVal sender As System.Object, ByVal e As AxProject1.__KtFlex_KeyUpEvent) Handles KtFlex1.KeyUpEvent
 
     End Sub
 

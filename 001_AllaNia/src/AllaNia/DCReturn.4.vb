@@ -8,7 +8,7 @@ Partial Public Class DCReturn
     ''' <summary>
     ''' No Handles clause here; runs only if attached through AddHandler.
     ''' </summary>
-    Private Sub TxtCno_TextChanged(sender As Object, e As EventArgs)
+    Private Sub TxtCno_TextChanged(sender As Object, e As EventArgs) Handles TxtCno.TextChanged
     End Sub
 End Class
 End Namespace

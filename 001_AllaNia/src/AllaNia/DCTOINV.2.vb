@@ -61,7 +61,7 @@ Partial Public Class DCtoInv
             End If
         End If
     End Sub
-    Private Sub KtFlex1_KtValidate(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub KtFlex1_KtValidate(ByVal sender As Object, ByVal e As System.EventArgs) Handles KtFlex1.KtValidate
         Try
             Dim Dt As New DataTable
             If KtFlex1.Col = 1 Then

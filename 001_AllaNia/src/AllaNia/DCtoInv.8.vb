@@ -9,7 +9,7 @@ Namespace allaNia
 Partial Public Class DCtoInv
     Inherits System.Windows.Forms.Form
 
-    Private Sub KtFlex1_RowColChange(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub KtFlex1_RowColChange(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles KtFlex1.RowColChange
         ' On a row with no item name, the cursor cannot stay on the name column or any column to
         ' its right. It is sent back to the item code column, so a line is started from its code.
         If (KtFlex1.Col >= grpcol.ItemName) And Len(Trim$(RnullS(KtFlex1.TextMatrix(KtFlex1.Row, grpcol.ItemName)))) = 0 Then

@@ -100,10 +100,10 @@ Public Class FreeScheme
     Private Sub btnexit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Me.Close()
     End Sub
-    Private Sub Btnsave_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Btnsave_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Btnsave.GotFocus
         BtnSave.BackColor = Color.MidnightBlue
     End Sub
-    Private Sub Btnsave_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Btnsave_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Btnsave.LostFocus
         BtnSave.BackColor = Color.SteelBlue
     End Sub
     Private Sub txtcode_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)

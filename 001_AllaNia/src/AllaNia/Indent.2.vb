@@ -201,7 +201,7 @@ Partial Public Class Indent
             MsgBox("No internet Connection")
         End Try
     End Sub
-    Private Sub KtFlex1_KtValidate(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub KtFlex1_KtValidate(ByVal sender As Object, ByVal e As System.EventArgs) Handles KtFlex1.KtValidate
         Dim x1 As Double, x2 As Double, x3 As Double
         Dim sds As New DataSet
         If KtFlex1.Col = 1 Then

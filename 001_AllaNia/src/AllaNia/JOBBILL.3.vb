@@ -7,7 +7,7 @@ Partial Public Class JOBBILL
 
     '#### GLOABAL VARIABLES ########
 
-    Private Sub KtFlex1_KtValidate(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub KtFlex1_KtValidate(ByVal sender As Object, ByVal e As System.EventArgs) Handles KtFlex1.KtValidate
         Try
             Dim clm As New DataTable
             If KtFlex1.Col = 1 Then

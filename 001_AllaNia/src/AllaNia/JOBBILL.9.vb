@@ -92,7 +92,7 @@ Partial Public Class JOBBILL
         Calc_Addlesstotal()
     End Sub
 
-    Private Sub KtFlex1_RowColChange(sender As Object, e As EventArgs)
+    Private Sub KtFlex1_RowColChange(sender As Object, e As EventArgs) Handles KtFlex1.RowColChange
 
         ' While the product code in column 1 is blank, the cursor is pulled back to column 1.
         If KtFlex1.Col >= 1 And Len(Trim(RnullS(KtFlex1.TextMatrix(CInt(KtFlex1.Row), 1)))) = 0 Then

@@ -183,7 +183,7 @@ Partial Public Class JOBCONVERSION
         FraStock.Visible = True
         DgStock.Focus()
     End Sub
-    Private Sub KtFlex1_KtValidate(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub KtFlex1_KtValidate(ByVal sender As Object, ByVal e As System.EventArgs) Handles KtFlex1.KtValidate
         Dim dt As New DataTable
         Dim RSS As String
 
@@ -256,7 +256,7 @@ Partial Public Class JOBCONVERSION
 
     End Sub
 
-    Private Sub KtFlex1_RowColChange(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub KtFlex1_RowColChange(ByVal sender As Object, ByVal e As System.EventArgs) Handles KtFlex1.RowColChange
 
         ' Column 0 always shows the row number.
         KtFlex1.set_TextMatrix(KtFlex1.Row, 0, CStr(KtFlex1.Row))

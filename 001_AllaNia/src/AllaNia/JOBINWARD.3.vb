@@ -561,7 +561,7 @@ Partial Public Class JOBINWARD
         KtFlex1.TextMatrix(KtFlex1.Row, 38) = storstr
 
     End Sub
-    Private Sub KtFlex1_KtValidate(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub KtFlex1_KtValidate(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles KtFlex1.KtValidate
         Dim adoBoid As New DataTable
         If KtFlex1.Col = 1 Then
 
@@ -636,7 +636,7 @@ Partial Public Class JOBINWARD
 
     End Sub
 
-    Private Sub KtFlex1_RowColChange(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub KtFlex1_RowColChange(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles KtFlex1.RowColChange
         KtFlex1.TextMatrix(KtFlex1.Row, 0) = KtFlex1.Row
         ' Rows without a product code can only be edited in the code column.
         If KtFlex1.Col >= 1 And Len(Trim(RnullS(KtFlex1.TextMatrix(KtFlex1.Row, 1)))) = 0 Then KtFlex1.Col = 1

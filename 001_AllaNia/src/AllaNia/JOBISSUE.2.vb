@@ -88,7 +88,7 @@ Partial Public Class JOBISSUE
             Exit Sub
         End If
     End Sub
-    Private Sub KtFlex1_KtValidate(sender As Object, e As EventArgs)
+    Private Sub KtFlex1_KtValidate(sender As Object, e As EventArgs) Handles KtFlex1.KtValidate
         Dim Dt As New DataTable
         Dim Str As String
         If KtFlex1.Col = 1 Then

@@ -181,18 +181,18 @@ Public Class JobImport
         SpDt.Clear()
         DgvItem.DataSource = SpDt
     End Sub
-    Private Sub DgvItem_CellBeginEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs)
+    Private Sub DgvItem_CellBeginEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs) Handles DgvItem.CellBeginEdit
     End Sub
-    Private Sub DgvItem_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DgvItem_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DgvItem.CellDoubleClick
     End Sub
-    Private Sub DgvItem_CellEnter(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs)
+    Private Sub DgvItem_CellEnter(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles DgvItem.CellEnter
     End Sub
-    Private Sub DgvItem_CellLeave(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs)
+    Private Sub DgvItem_CellLeave(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles DgvItem.CellLeave
     End Sub
-    Private Sub DgvItem_CellValidating(ByVal sender As Object, ByVal e As DataGridViewCellValidatingEventArgs)
+    Private Sub DgvItem_CellValidating(ByVal sender As Object, ByVal e As DataGridViewCellValidatingEventArgs) Handles DgvItem.CellValidating
         On Error Resume Next
     End Sub
-    Private Sub DgvItem_DataError(ByVal sender As Object, ByVal e As DataGridViewDataErrorEventArgs)
+    Private Sub DgvItem_DataError(ByVal sender As Object, ByVal e As DataGridViewDataErrorEventArgs) Handles DgvItem.DataError
         Try
         Catch ex As Exception
         End Try
@@ -296,13 +296,13 @@ Public Class JobImport
         ClearAll()
         Get_Pending()
     End Sub
-    Private Sub DgvItem_RowEnter(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs)
+    Private Sub DgvItem_RowEnter(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles DgvItem.RowEnter
         DgvItem.Item(0, e.RowIndex).Value = e.RowIndex + 1
     End Sub
-    Private Sub DgvItem_RowValidating(ByVal sender As Object, ByVal e As DataGridViewCellCancelEventArgs)
+    Private Sub DgvItem_RowValidating(ByVal sender As Object, ByVal e As DataGridViewCellCancelEventArgs) Handles DgvItem.RowValidating
         Calc_Total()
     End Sub
-    Private Sub txtBranch_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtBranch_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtBranch.KeyDown
         If e.KeyCode = Keys.F3 Then
             m_SrchAcmas(txtBranch, "")
         End If
@@ -310,7 +310,7 @@ Public Class JobImport
     ''' <summary>
     ''' Focus stays in the branch box until the code matches an existing branch.
     ''' </summary>
-    Private Sub txtBranch_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+    Private Sub txtBranch_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtBranch.Validating
         BrdataFn.GetBrmas(txtBranch.Text, Brdata, DbService1)
         If Brdata.BrExists = False Then
             e.Cancel = True
@@ -321,7 +321,7 @@ Public Class JobImport
     ''' <summary>
     ''' Suppressing Enter stops the grid from moving to the next row.
     ''' </summary>
-    Private Sub DgvItem_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub DgvItem_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DgvItem.KeyDown
         If e.KeyCode = Keys.Enter Then
             e.SuppressKeyPress = True
         Else
@@ -348,7 +348,7 @@ Public Class JobImport
     ''' The grid reuses its editing TextBox. Removing the handlers before adding them keeps them
     ''' from being attached more than once.
     ''' </summary>
-    Private Sub DgvItem_EditingControlShowing(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewEditingControlShowingEventArgs)
+    Private Sub DgvItem_EditingControlShowing(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewEditingControlShowingEventArgs) Handles DgvItem.EditingControlShowing
         If DgvItem.CurrentCell.ColumnIndex = 1 Or DgvItem.CurrentCell.ColumnIndex = 2 Then
             If TypeOf e.Control Is TextBox Then
                 sSrchFlg = "I"

@@ -207,7 +207,7 @@ Partial Public Class LPONEW
     ''' Column 1 validates the product code and fills the row from the product master and the web
     ''' service. Later columns recalculate totals.
     ''' </summary>
-    Private Sub KtFlex1_KtValidate(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub KtFlex1_KtValidate(ByVal sender As Object, ByVal e As EventArgs) Handles KtFlex1.KtValidate
 
         Dim ds1 As New DataSet
         Dim l3, l6, l12 As Double

@@ -47,7 +47,7 @@ Public Class MTHPNL
         DisplayList()
 
     End Sub
-    Private Sub txtBc_KeyDown(sender As Object, e As KeyEventArgs)
+    Private Sub txtBc_KeyDown(sender As Object, e As KeyEventArgs) Handles txtBc.KeyDown
         Try
             If e.KeyCode = Keys.F3 Then
                 m_SrchBUNIT(txtBc, "")
@@ -56,7 +56,7 @@ Public Class MTHPNL
         End Try
     End Sub
 
-    Private Sub txtBc_Validating(sender As Object, e As CancelEventArgs)
+    Private Sub txtBc_Validating(sender As Object, e As CancelEventArgs) Handles txtBc.Validating
         Try
             If Len(Trim(txtBc.Text)) = 0 Then
                 Exit Sub

@@ -626,7 +626,7 @@ Public Class NarLedNew
 
     End Sub
 
-    Private Sub TxtCode_TextChanged(sender As Object, e As EventArgs)
+    Private Sub TxtCode_TextChanged(sender As Object, e As EventArgs) Handles TxtCode.TextChanged
 
     End Sub
 End Class

@@ -20,7 +20,7 @@ Partial Public Class POSNEW
 
     End Sub
 
-  Private Sub AltCash_Paint(sender As Object, e As PaintEventArgs)
+  Private Sub AltCash_Paint(sender As Object, e As PaintEventArgs) Handles AltCash.Paint
 
   End Sub
 

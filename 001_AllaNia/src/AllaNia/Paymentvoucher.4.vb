@@ -11,7 +11,7 @@ Namespace allaNia
 Partial Public Class Paymentvoucher
     Inherits System.Windows.Forms.Form
 
-    Private Sub KtFlex1_KtValidate(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub KtFlex1_KtValidate(ByVal sender As Object, ByVal e As System.EventArgs) Handles KtFlex1.KtValidate
         Dim dbal As Double, DaTaBc As New DataTable, dblDateDiff As Double = 0
         If KtFlex1.Col = 5 Then
             If m_Sysc.BPayment = True Then
@@ -107,7 +107,7 @@ Partial Public Class Paymentvoucher
         End If
     End Sub
 
-    Private Sub KtFlex1_RowColChange(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub KtFlex1_RowColChange(ByVal sender As Object, ByVal e As System.EventArgs) Handles KtFlex1.RowColChange
         ' Until a row has an account code, the cursor cannot leave column 1.
         If KtFlex1.Col >= 1 And Len(Trim(RnullS(KtFlex1.get_TextMatrix(KtFlex1.Row, 1)))) = 0 Then
             KtFlex1.Col = 1
@@ -170,14 +170,14 @@ Partial Public Class Paymentvoucher
         FraCheque.Visible = False
     End Sub
 
-    Private Sub BtnHeaderMin_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub BtnHeaderMin_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BtnHeaderMin.Click
         Me.WindowState = FormWindowState.Minimized
     End Sub
-    Private Sub BtnHeaderMax_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub BtnHeaderMax_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BtnHeaderMax.Click
         Me.WindowState = FormWindowState.Maximized
     End Sub
 
-    Private Sub BtnHeaderClose_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub BtnHeaderClose_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BtnHeaderClose.Click
 
         Me.Dispose()
     End Sub
@@ -220,7 +220,7 @@ Partial Public Class Paymentvoucher
 
     End Sub
 
-    Private Sub ChkBalanc_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ChkBalanc_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChkBalanc.CheckedChanged
         If ChkBalanc.Checked = True Then
             LblCashbal.Visible = True
             Lblgridbal.Visible = True
@@ -238,7 +238,7 @@ Partial Public Class Paymentvoucher
 
     End Sub
 
-    Private Sub NumUpdown_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub NumUpdown_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumUpdown.ValueChanged
         ' The value is capped at LastVou. Setting Value raises this event again with the capped
         ' value, so Exit Sub stops the voucher from loading twice.
         If NumUpdown.Value > LastVou Then

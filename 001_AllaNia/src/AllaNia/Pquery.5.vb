@@ -179,13 +179,13 @@ Partial Public Class Pquery
         Rpt_View.CrptV.ReportSource = MyRpt
         Rpt_View.Show()
     End Sub
-    Private Sub DgvRpt_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DgvRpt_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DgvRpt.CellDoubleClick
         ' A row whose s_typ reads as 0 has no bill to open. Otherwise s_typ is passed to RPT_BILL
         ' as the bill type.
         If rnull(DgvRpt.Rows(DgvRpt.CurrentRow.Index).Cells("s_typ").Value) = 0 Then Exit Sub
         View_Bill()
     End Sub
-    Private Sub DgvRpt_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub DgvRpt_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DgvRpt.KeyDown
         If e.KeyCode = Keys.Enter Then
             If rnull(DgvRpt.Rows(DgvRpt.CurrentRow.Index).Cells("s_typ").Value) = 0 Then Exit Sub
             View_Bill()

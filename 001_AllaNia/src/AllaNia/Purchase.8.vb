@@ -170,7 +170,7 @@ Partial Public Class Purchase
         PanelButtons.Enabled = True
         Btnsave.Focus()
     End Sub
-    Private Sub Label33_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub Label33_Click(sender As System.Object, e As System.EventArgs) Handles Label33.Click
 
     End Sub
     Private Sub KtFlex1_KeyDownEvent(ByVal sender As Object, ByVal e As AxProject1.__KtFlex_KeyDownEvent) Handles KtFlex1.KeyDownEvent

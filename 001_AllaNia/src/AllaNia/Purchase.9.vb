@@ -7,7 +7,7 @@ Namespace allaNia
 Partial Public Class Purchase
     Inherits System.Windows.Forms.Form
 
-    Private Sub KtFlex1_KtValidate(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub KtFlex1_KtValidate(ByVal sender As Object, ByVal e As EventArgs) Handles KtFlex1.KtValidate
         Dim Dt As New DataTable
         If KtFlex1.Col = 1 Then
             If Trim(RnullS(KtFlex1.TextMatrix(KtFlex1.Row, 1))) = "." Then
@@ -195,7 +195,7 @@ Partial Public Class Purchase
         End If
     End Sub
 
-    Private Sub KtFlex1_RowColChange(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub KtFlex1_RowColChange(ByVal sender As Object, ByVal e As EventArgs) Handles KtFlex1.RowColChange
         ' Column 0 always shows the row number as the serial.
         KtFlex1.TextMatrix(KtFlex1.Row, 0) = KtFlex1.Row
         ' While the code is blank, any move to a later column is sent back to column 1, so rates

@@ -86,7 +86,7 @@ Partial Public Class PurchaseReturn
             KtFlex1.Focus()
         End If
     End Sub
-    Private Sub KtFlex1_KtValidate(sender As Object, e As EventArgs)
+    Private Sub KtFlex1_KtValidate(sender As Object, e As EventArgs) Handles KtFlex1.KtValidate
         Dim AcTab As New DataTable
 
         If KtFlex1.Col = 1 Then
@@ -172,7 +172,7 @@ Partial Public Class PurchaseReturn
     Private Sub KtFlex1_KeyUpEvent(sender As Object, e As AxProject1.__KtFlex_KeyUpEvent) Handles KtFlex1.KeyUpEvent
 
     End Sub
-    Private Sub KtFlex1_RowColChange(sender As Object, e As EventArgs)
+    Private Sub KtFlex1_RowColChange(sender As Object, e As EventArgs) Handles KtFlex1.RowColChange
         KtFlex1.TextMatrix(KtFlex1.Row, 0) = KtFlex1.Row
         ' Column 0 shows the row number. The cursor cannot leave column 1 while the product code
         ' is empty.

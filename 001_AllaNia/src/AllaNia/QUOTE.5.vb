@@ -326,7 +326,7 @@ Partial Public Class QUOTE
 
     End Sub
 
-    Private Sub KtFlex1_RowColChange(sender As System.Object, e As System.EventArgs)
+    Private Sub KtFlex1_RowColChange(sender As System.Object, e As System.EventArgs) Handles KtFlex1.RowColChange
         ' The cursor stays in the item code column until that row has a code.
         If KtFlex1.Col >= 1 And Len(Trim(Module1.RnullS(KtFlex1.TextMatrix(KtFlex1.Row, 1)))) = 0 Then KtFlex1.Col = 1
         LblPack1.Text = Trim(Module1.RnullS(KtFlex1.TextMatrix(KtFlex1.Row, 25)))

@@ -97,7 +97,7 @@ Partial Public Class RFP
             End If
         End If
     End Sub
-    Private Sub KtFlex1_KtValidate(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub KtFlex1_KtValidate(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles KtFlex1.KtValidate
         Dim TmpDt As New DataTable
         If KtFlex1.Col = 1 Then
             ' A lone "." in the code column jumps to Save instead of looking up a product.

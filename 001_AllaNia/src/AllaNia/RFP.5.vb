@@ -368,7 +368,7 @@ Partial Public Class RFP
         Calc_Addlesstotal()
     End Sub
 
-    Private Sub KtFlex1_RowColChange(sender As Object, e As EventArgs)
+    Private Sub KtFlex1_RowColChange(sender As Object, e As EventArgs) Handles KtFlex1.RowColChange
         ' While a line has no product code, the cursor is held in the code column.
         If KtFlex1.Col >= 1 And Len(Trim(RnullS(KtFlex1.TextMatrix(KtFlex1.Row, 1)))) = 0 Then KtFlex1.Col = 1
         LblPack1.Text = Trim(RnullS(KtFlex1.TextMatrix(KtFlex1.Row, 25)))

@@ -83,7 +83,7 @@ Partial Public Class ReceiptVoucher
             Exit Sub
         End If
     End Sub
-    Private Sub KtFlex1_KtValidate(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub KtFlex1_KtValidate(ByVal sender As Object, ByVal e As System.EventArgs) Handles KtFlex1.KtValidate
         Dim bal As Double
         Dim DtP As New DataTable
         bal = 0
@@ -180,7 +180,7 @@ Partial Public Class ReceiptVoucher
         Else
         End If
     End Sub
-    Private Sub KtFlex1_RowColChange(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub KtFlex1_RowColChange(ByVal sender As Object, ByVal e As System.EventArgs) Handles KtFlex1.RowColChange
         ' The cursor cannot leave column 1 while the row has no account code.
         If KtFlex1.Col >= 1 And Len(Trim(RnullS(KtFlex1.TextMatrix(KtFlex1.Row, 1)))) = 0 Then KtFlex1.Col = 1
     End Sub

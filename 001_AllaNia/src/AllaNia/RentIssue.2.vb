@@ -71,7 +71,7 @@ Partial Public Class RentIssue
         End If
     End Sub
 
-    Private Sub KtFlex1_KtValidate(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub KtFlex1_KtValidate(ByVal sender As Object, ByVal e As System.EventArgs) Handles KtFlex1.KtValidate
 
         Dim mdv As New DataTable
         If KtFlex1.Col = 1 Then

@@ -72,7 +72,7 @@ Partial Public Class RentReturn
         End With
     End Sub
 
-    Private Sub KtFlex1_KtValidate(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub KtFlex1_KtValidate(ByVal sender As Object, ByVal e As System.EventArgs) Handles KtFlex1.KtValidate
         Dim PR_add As New DataTable
         With KtFlex1
             If .Col = 1 Then

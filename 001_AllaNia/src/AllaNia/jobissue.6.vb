@@ -612,7 +612,7 @@ Partial Public Class JOBISSUE
 
         End If
     End Sub
-    Private Sub KtFlex1_RowColChange(sender As Object, e As EventArgs)
+    Private Sub KtFlex1_RowColChange(sender As Object, e As EventArgs) Handles KtFlex1.RowColChange
         ' With no item code in the row, the cursor is held in column 1.
         If KtFlex1.Col >= 1 And Len(Trim(RnullS(KtFlex1.get_TextMatrix(KtFlex1.Row, 1)))) = 0 Then KtFlex1.Col = 1
         ' Remembers the last non-empty item code for use by other lookups.
