@@ -485,7 +485,6 @@ Public Class SalesJobTests
     Public Sub A_POS_card_sale_is_saved_with_its_card_payment()
         Ui.Run(Sub()
                    Dim m = T2.Admin()
-                   T2.Account("C", "CARD", "BA")
                    Product("S2PD", 30, 30)
                    Dim p = PosOf(m, "S2PD")
                    p.BtnPayCard.PerformClick()

@@ -47,7 +47,9 @@ insert into acmas (ac_cod, ac_nm, ac_pl, ac_gc, ac_grid, ac_typ, ac_untyp, ac_ma
     ('C001', 'ALPHA STORES', 'TOWN', 'SD', 6, 1, 'SD', 'CUA', 3, 0, 0, '', '', ''),
     ('S001', 'BETA SUPPLIERS', 'TOWN', 'SC', 7, 1, 'SC', 'CUL', 4, 0, 0, '', '', ''),
     -- the account the bills' postings round off to (code COI, as the program's posting names it)
-    ('COI', 'ROUND OFF', 'TOWN', 'SA', 8, 1, '', '', 5, 0, 0, '', '', '');
+    ('COI', 'ROUND OFF', 'TOWN', 'SA', 8, 1, '', '', 5, 0, 0, '', '', ''),
+    -- the account POS Billing's card payments post to (code C, as its card line names it)
+    ('C', 'CARD', 'TOWN', 'BA', 5, 1, 'BA', 'CUA', 6, 0, 0, '', '', '');
 
 insert into acaddress (ad_acid, ad_ad1, ad_ad2, ad_ad3, ad_bank, ad_branch, ad_stno, ad_cstno, ad_rc, ad_crllimit, ad_crp, ad_ph, ad_mail, ad_dis, ad_ftyp, ad_deatyp, ad_state)
 select ac_id, 'MAIN ROAD', '', '', '', '', '', '', '', 0, 0, '', '', 0, 0, 0, '' from acmas;
