@@ -396,8 +396,8 @@ Partial Public Class DBService
 
     ''' <summary>
     ''' The closing stock of every branch at the end of Dt (yyyy-MM-dd), valued at the products'
-    ''' purchase rate: each branch's batches now (stomas, those received by Dt) less the movements
-    ''' after Dt (StockMoves), one row a branch with its business unit (lbu_nm), name (lbr_nm) and
+    ''' purchase rate: each branch's batches now (stomas) less the movements after Dt (StockMoves,
+    ''' the receipts that made batches included, as the stock statement counts them), one row a branch with its business unit (lbu_nm), name (lbr_nm) and
     ''' code (lbr_cod), side t_tc 1 and the value t_lamt. sCons is the inventory catalog.
     ''' </summary>
     Public Function fvGetSTOCKPOSTALLBRANCHES(ByVal sCons As String, ByVal Dt As String) As DataSet
@@ -406,7 +406,7 @@ Partial Public Class DBService
         Using Cn As NpgsqlConnection = Connect(StockCon(sCons))
             For Each Br As DataRow In Fill(Cn, "select br_cod from brmas order by br_cod", "", New Object() {}).Tables(0).Rows
                 Dim Ds As DataSet = Fill(Cn, "with " & StockMoves & ", " &
-                    "st as (select st_cod, sum(coalesce(st_qty, 0)) as qty from stomas where st_brcod = @bc and (st_dt is null or st_dt < @c) group by st_cod), " &
+                    "st as (select st_cod, sum(coalesce(st_qty, 0)) as qty from stomas where st_brcod = @bc group by st_cod), " &
                     "m as (select cod, sum(rct + othrct - iss - othiss) as aft from mv where dt >= @c group by cod) " &
                     "select coalesce(max(u.bu_nm), '') as lbu_nm, max(b.br_nm) as lbr_nm, max(b.br_cod) as lbr_cod, '1' as t_tc, 'Closing Stock' as t_lgnm, " &
                     "'Closing Stock ' || max(b.br_nm) as t_ldes, coalesce((select sum((coalesce(st.qty, 0) - coalesce(m.aft, 0)) / coalesce(nullif(p.pm_un, 0), 1) * coalesce(p.pm_prt, 0)) " &

@@ -2,7 +2,8 @@
 ' STARTTLS at m_MailHost, which Mail_Frm takes from the setting MailHost): a small SMTP listener,
 ' started with the web-service stand-in, that keeps each message it receives as a .eml file in the
 ' folder ALLANIA_MAILDIR (default /tmp/allania-mail). Its certificate (made once, kept in that
-' folder) is added to Mono's trust store with cert-sync, so that the program's client accepts it.
+' folder) is added to Mono's trust store with cert-sync, so that the program's client accepts it,
+' and the ones made before for other folders are taken out of it.
 Imports System.IO
 Imports System.Net
 Imports System.Net.Security
@@ -55,7 +56,18 @@ Public Module Mail
                 End Using
             End Using
         End If
+        Dim Mine As X509Certificate2 = X509CertificateLoader.LoadPkcs12FromFile(Pfx, Nothing)
         Try
+            ' A listener's certificate made before in another mail folder has the same subject; Mono's
+            ' client would take that one as the issuer and refuse this one, so it leaves the trust store.
+            Dim Trust As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), ".mono", "certs", "Trust")
+            If Directory.Exists(Trust) Then
+                For Each F As String In Directory.GetFiles(Trust, "*.cer")
+                    Using Old As X509Certificate2 = X509CertificateLoader.LoadCertificateFromFile(F)
+                        If Old.Subject = Mine.Subject AndAlso Old.Thumbprint <> Mine.Thumbprint Then File.Delete(F)
+                    End Using
+                Next
+            End If
             Using P As Process = Process.Start(New ProcessStartInfo("cert-sync", "--user " & Path.Combine(Dir, "smtp.pem")) With {.RedirectStandardOutput = True, .UseShellExecute = False})
                 P.StandardOutput.ReadToEnd()
                 P.WaitForExit()
@@ -63,7 +75,7 @@ Public Module Mail
         Catch ex As Exception
             Console.Error.WriteLine("Mail: cert-sync: " & ex.Message)
         End Try
-        Return X509CertificateLoader.LoadPkcs12FromFile(Pfx, Nothing)
+        Return Mine
     End Function
 
     ''' <summary>One SMTP session: EHLO, STARTTLS, MAIL, RCPT, DATA (kept as a file), QUIT.</summary>

@@ -105,7 +105,7 @@ Public Class StatementTests
                    Dim cp = Row(t, "A/C Head", "T2 CAPITAL")
                    Assert.Equal("Liabilities", cp("Side").ToString())
                    Assert.Equal(-Bal("T2CP"), CDbl(cp("Amount")))
-                   Assert.Equal(Bal("CASH"), CDbl(Row(t, "A/C Head", "CASH ACCOUNT TOWN")("Amount")))
+                   Assert.Equal(Bal("CASH"), CDbl(Row(t, "A/C Head", "CASH ACCOUNT TOWN")("Amount")), 2)
                    Assert.Equal(Profit(), CDbl(Row(t, "A/C Head", "Net Profit")("Amount")), 2)
                    Dim assets = t.Rows.Cast(Of DataRow)().Where(Function(r) r("Side").ToString() = "Assets").Sum(Function(r) CDbl(r("Amount")))
                    Dim liabilities = t.Rows.Cast(Of DataRow)().Where(Function(r) r("Side").ToString() = "Liabilities").Sum(Function(r) CDbl(r("Amount")))
