@@ -106,7 +106,7 @@ Partial Class Cusmas
         '
         'Label4
         '
-        Me.Label4.AutoSize = True
+        Me.Label4.AutoSize = False
         Me.Label4.BackColor = System.Drawing.Color.White
         Me.Label4.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label4.ForeColor = System.Drawing.Color.Black
@@ -128,7 +128,7 @@ Partial Class Cusmas
         '
         'Label5
         '
-        Me.Label5.AutoSize = True
+        Me.Label5.AutoSize = False
         Me.Label5.BackColor = System.Drawing.Color.White
         Me.Label5.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label5.ForeColor = System.Drawing.Color.Black
@@ -238,7 +238,7 @@ Partial Class Cusmas
         '
         'LblRc
         '
-        Me.LblRc.AutoSize = True
+        Me.LblRc.AutoSize = False
         Me.LblRc.BackColor = System.Drawing.Color.White
         Me.LblRc.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.LblRc.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
