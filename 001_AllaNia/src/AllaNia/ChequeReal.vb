@@ -204,7 +204,7 @@ Public Class ChequeReal
         Try
             Dim Dt As DataTable = DgvChq.DataSource
             If Dt Is Nothing Then Exit Sub
-            DgvChq.EndEdit()
+            DgvChq.EndEdit() : BindingContext(Dt).EndCurrentEdit()
             For Each r As DataRow In Dt.Rows
                 If r.RowState = DataRowState.Modified Then
                     If r("Cleared") = True And Not IsDBNull(r("ClDate")) Then

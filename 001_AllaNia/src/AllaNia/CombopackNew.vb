@@ -50,6 +50,8 @@ Public Class CombopackNew
         For Each dr As DataRow In Dt.Rows
             ItemDt.Rows.Add(RnullS(dr("CO_SLNO")), RnullS(dr("CO_PMCOD")), RnullS(dr("PM_NM")), rnull(dr("CO_QTY")))
         Next
+        ' Under Mono the grid's own new row loses what is typed into it, so the table keeps a blank last row instead.
+        ItemDt.Rows.Add() : ItemDt.DefaultView.AllowNew = False
         DgvItem.DataSource = ItemDt
         DgvItem.EnableHeadersVisualStyles = False
         DgvItem.ColumnHeadersDefaultCellStyle.BackColor = Color.SteelBlue
@@ -113,11 +115,12 @@ Public Class CombopackNew
         End If
         DgvItem.Rows(e.RowIndex).Cells("CO_PMCOD").Value = Code
         DgvItem.Rows(e.RowIndex).Cells("PM_NM").Value = Prodata.CPM_NM
+        If e.RowIndex = ItemDt.Rows.Count - 1 Then ItemDt.Rows.Add()
     End Sub
 
     Private Sub BtnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSave.Click
         If Len(Trim(LblName.Text)) = 0 Then TxtCode.Focus() : Exit Sub
-        DgvItem.EndEdit()
+        DgvItem.EndEdit() : BindingContext(ItemDt).EndCurrentEdit()
         ' Rows are numbered in the order shown; rows without a code are left out.
         Dim Sn As Integer = 0
         For Each dr As DataRow In ItemDt.Rows

@@ -32,6 +32,8 @@ Public Class Locissue
         For Each dtrw As DataRow In Dt.Rows
             M_Dt.Rows.Add(RnullS(dtrw!LD_PMCOD), RnullS(dtrw!PM_NM), TransformN(rnull(dtrw!LD_QTY), 12, m_Iqtypos, True, ""), rnull(dtrw!LD_PMID))
         Next
+        ' Under Mono the grid's own new row loses what is typed into it, so the table keeps a blank last row instead.
+        M_Dt.Rows.Add() : M_Dt.DefaultView.AllowNew = False
         DgvItems.DataSource = M_Dt
         DgvItems.Columns("Product").Width = 400
         DgvItems.Columns("Product").ReadOnly = True
@@ -172,6 +174,7 @@ Public Class Locissue
         If ProData.CPM_EXIST Then
             Row.Cells("Product").Value = ProData.CPM_NM
             Row.Cells("Pmid").Value = ProData.CPM_ID
+            If e.RowIndex = M_Dt.Rows.Count - 1 Then M_Dt.Rows.Add()
         Else
             Row.Cells("Product").Value = ""
             Row.Cells("Pmid").Value = 0
@@ -191,7 +194,7 @@ Public Class Locissue
     Private Function SaveData() As Boolean
         If Len(Trim(TxtCrCode.Text)) = 0 Then MessageBox.Show("Location not entered") : TxtCrCode.Focus() : Return False
         If Len(Trim(TxtRc.Text)) = 0 Then MessageBox.Show("Salesman not entered") : TxtRc.Focus() : Return False
-        DgvItems.EndEdit()
+        DgvItems.EndEdit() : BindingContext(M_Dt).EndCurrentEdit()
         If Not Setdata() Then MessageBox.Show("No items entered") : DgvItems.Focus() : Return False
         LocissDataFn.AddLocissue(LocissData, IIf(Editing, 1, 0))
         If LocissData.Vno = 0 Then MessageBox.Show("Not saved") : Return False

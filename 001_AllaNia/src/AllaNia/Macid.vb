@@ -21,9 +21,15 @@ Public Class Macid
     Private Sub Macid_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         LblMacid.Text = M_Macid
         UserdataFn.GetMacid(MacDt)
+        ' Under Mono the grid's own new row loses what is typed into it, so the table keeps a blank last row instead.
+        MacDt.Rows.Add() : MacDt.DefaultView.AllowNew = False
         DgvMac.DataSource = MacDt
         DgvMac.Columns("M_ID").HeaderText = "Machine Id"
         DgvMac.Columns("M_ID").Width = 350
+    End Sub
+
+    Private Sub DgvMac_CellEndEdit(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles DgvMac.CellEndEdit
+        If e.RowIndex = MacDt.Rows.Count - 1 And Trim(RnullS(DgvMac.Rows(e.RowIndex).Cells("M_ID").Value)) <> "" Then MacDt.Rows.Add()
     End Sub
 
     Private Sub cmdExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdExit.Click
@@ -32,7 +38,7 @@ Public Class Macid
 
     Private Sub CmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdSave.Click
         Dim sr As New StringWriter
-        DgvMac.EndEdit()
+        DgvMac.EndEdit() : BindingContext(MacDt).EndCurrentEdit()
         MacDt.TableName = "Table"
         MacDt.WriteXml(sr)
         If UserdataFn.AddMacid(sr.ToString) = False Then

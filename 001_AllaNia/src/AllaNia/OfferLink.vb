@@ -56,6 +56,8 @@ Public Class OfferLink
         For Each dr As DataRow In Dt.Rows
             LinkDt.Rows.Add(RnullS(dr("CODE")), RnullS(dr("NAME")))
         Next
+        ' Under Mono the grid's own new row loses what is typed into it, so the table keeps a blank last row instead.
+        LinkDt.Rows.Add() : LinkDt.DefaultView.AllowNew = False
         DgvLink.DataSource = LinkDt
         DgvLink.EnableHeadersVisualStyles = False
         DgvLink.ColumnHeadersDefaultCellStyle.BackColor = Color.SteelBlue
@@ -112,11 +114,12 @@ Public Class OfferLink
         End If
         DgvLink.Rows(e.RowIndex).Cells("CODE").Value = Code
         DgvLink.Rows(e.RowIndex).Cells("NAME").Value = Nm
+        If Code <> "" And e.RowIndex = LinkDt.Rows.Count - 1 Then LinkDt.Rows.Add()
     End Sub
 
     Private Sub BtnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSave.Click
         If Not Fdata.EXIST Then txtname.Focus() : Exit Sub
-        DgvLink.EndEdit()
+        DgvLink.EndEdit() : BindingContext(LinkDt).EndCurrentEdit()
         Dim sw As New System.IO.StringWriter
         LinkDt.TableName = "Table"
         LinkDt.WriteXml(sw)

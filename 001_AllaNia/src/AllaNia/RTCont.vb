@@ -49,6 +49,8 @@ Public Class RTCont
         For Each dr As DataRow In Dt.Rows
             RateDt.Rows.Add(RnullS(dr("RT_PC")), RnullS(dr("RT_PN")), rnull(dr("RT_SRT")), rnull(dr("RT_RATE")))
         Next
+        ' Under Mono the grid's own new row loses what is typed into it, so the table keeps a blank last row instead.
+        RateDt.Rows.Add() : RateDt.DefaultView.AllowNew = False
         DgvRate.DataSource = RateDt
         DgvRate.EnableHeadersVisualStyles = False
         DgvRate.ColumnHeadersDefaultCellStyle.BackColor = Color.SteelBlue
@@ -106,11 +108,12 @@ Public Class RTCont
         DgvRate.Rows(e.RowIndex).Cells("RT_PC").Value = Code
         DgvRate.Rows(e.RowIndex).Cells("RT_PN").Value = Prodata.CPM_NM
         DgvRate.Rows(e.RowIndex).Cells("RT_SRT").Value = Prodata.CPM_SRT
+        If e.RowIndex = RateDt.Rows.Count - 1 Then RateDt.Rows.Add()
     End Sub
 
     Private Sub BtnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSave.Click
         If Len(Trim(LblName.Text)) = 0 Then TxtCode.Focus() : Exit Sub
-        DgvRate.EndEdit()
+        DgvRate.EndEdit() : BindingContext(RateDt).EndCurrentEdit()
         ' Every row carries the contract's dates.
         RateDt.Columns.Add(New DataColumn("RT_DTF", GetType(String)))
         RateDt.Columns.Add(New DataColumn("RT_DTT", GetType(String)))

@@ -115,6 +115,7 @@ Public Class SalesManMaster
         If Not DbService1.fbAddSalesMan(strm.ToString(), m_Constring, "SERVICE_USER", "SERVICE_PASSWORD") Then
             MessageBox.Show("not added")
         End If
+        TxtCode.Text = ""
         ClearAll()
         TxtCode.Focus()
     End Sub
