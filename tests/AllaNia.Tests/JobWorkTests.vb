@@ -212,8 +212,8 @@ Public Class JobWorkTests
                    Assert.Equal("TOWN VAN", f.LblCrcode.Text)
                    f.TxtRc.Text = "R01"
                    Assert.False(Validate(f, "TxtRc_Validating"))
-                   AddRow(f.DgvItems, "JW2SOAP", "", "12", "0")
-                   Handler(f, "DgvItems_CellEndEdit", f.DgvItems, New DataGridViewCellEventArgs(0, 0))
+                   TypeCell(f.DgvItems, 0, "Code", "JW2SOAP")
+                   TypeCell(f.DgvItems, 0, "Qty", "12")
                    Assert.Equal("SOAP JW2SOAP", CStr(f.DgvItems.Rows(0).Cells("Product").Value))
                    Ui.AnswerYes = True
                    Try

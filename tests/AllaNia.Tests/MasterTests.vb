@@ -14,6 +14,7 @@ Public Class MasterTests
                        f.TxtShort.Text = "TR"
                        f.TxtPassword.Text = "rp14"
                        f.CmdSave.PerformClick()
+                       Assert.Equal("", f.TxtCode.Text)
                        Dim r = Rows("select rm_nm, rm_sf, rm_password from repmas where rm_cod = 'T14R'")
                        Assert.Equal(1, r.Count)
                        Assert.Equal("TR", Trim(r(0)("rm_sf")))

@@ -299,8 +299,7 @@ Public Class ProductTests
                        f.txtname.Text = "T15 BRAND OFFER|" & id
                        Assert.False(Validate(f, "txtname_Validating"))
                        Assert.Equal("Brand", f.LblLink.Text)
-                       AddRow(f.DgvLink, "GEN", "")
-                       Handler(f, "DgvLink_CellEndEdit", f.DgvLink, New DataGridViewCellEventArgs(f.DgvLink.Columns("CODE").Index, 0))
+                       TypeCell(f.DgvLink, 0, "CODE", "GEN")
                        Assert.Equal("GENERAL", Trim(CStr(f.DgvLink.Rows(0).Cells("NAME").Value)))
                        f.BtnSave.PerformClick()
                        Dim r = Rows("select ol_typ, ol_code, ol_name from offerlink where ol_omid = " & id, m_InvConstring)
@@ -329,8 +328,8 @@ Public Class ProductTests
                        f.TxtCode.Text = "T15CK"
                        Assert.False(Validate(f, "TxtCode_Validating"))
                        Assert.Equal("T15 GIFT KIT", f.LblName.Text)
-                       AddRow(f.DgvItem, "", "T15CI", "", "2")
-                       Handler(f, "DgvItem_CellEndEdit", f.DgvItem, New DataGridViewCellEventArgs(f.DgvItem.Columns("CO_PMCOD").Index, 0))
+                       TypeCell(f.DgvItem, 0, "CO_PMCOD", "T15CI")
+                       TypeCell(f.DgvItem, 0, "CO_QTY", "2")
                        Assert.Equal("T15 KIT PART", Trim(CStr(f.DgvItem.Rows(0).Cells("PM_NM").Value)))
                        f.TxtSrt.Text = "28"
                        f.BtnSave.PerformClick()
@@ -363,8 +362,8 @@ Public Class ProductTests
                        Assert.Equal("T15 CONTRACT CUSTOMER", f.LblName.Text)
                        f.DtpDtf.Value = New Date(2026, 11, 1)
                        f.DtpDtt.Value = New Date(2026, 11, 30)
-                       AddRow(f.DgvRate, "T15RI", "", "", "35.5")
-                       Handler(f, "DgvRate_CellEndEdit", f.DgvRate, New DataGridViewCellEventArgs(f.DgvRate.Columns("RT_PC").Index, 0))
+                       TypeCell(f.DgvRate, 0, "RT_PC", "T15RI")
+                       TypeCell(f.DgvRate, 0, "RT_RATE", "35.5")
                        Assert.Equal("T15 CONTRACT ITEM", Trim(CStr(f.DgvRate.Rows(0).Cells("RT_PN").Value)))
                        Dim before = Ui.Messages.Count
                        f.BtnSave.PerformClick()

@@ -62,6 +62,16 @@ Public Module Screens
         Application.DoEvents()
     End Sub
 
+    ''' <summary>Types text into a grid cell as a user does: the cell is made current, its editing box
+    ''' gets the text and the grid commits the edit (EndEdit, as Enter does), raising its own events.</summary>
+    Public Sub TypeCell(g As DataGridView, row As Integer, col As String, text As String)
+        g.CurrentCell = g.Rows(row).Cells(col)
+        g.BeginEdit(True)
+        g.EditingControl.Text = text
+        g.EndEdit()
+        Application.DoEvents()
+    End Sub
+
     ''' <summary>Closes every screen the test opened, so the next test starts from the login.</summary>
     Public Sub CloseAll()
         For Each f In Application.OpenForms.OfType(Of Form)().Where(Function(x) x.GetType().Namespace = "allaNia" AndAlso TypeOf x IsNot allaNia.Mainform).ToList()

@@ -117,14 +117,16 @@ Public Class UserTests
                    Dim m = Ui.Login("ADMIN", "admin")
                    Try
                        Dim f = OpenFrom(Of Macid)(m.MacidSettingToolStripMenuItem)
-                       Dim dt = CType(f.DgvMac.DataSource, DataTable)
-                       dt.Rows.Add("T26-PC-ONE")
-                       dt.Rows.Add("T26-PC-TWO")
+                       TypeCell(f.DgvMac, f.DgvMac.Rows.Count - 1, "M_ID", "T26-PC-ONE")
+                       TypeCell(f.DgvMac, f.DgvMac.Rows.Count - 1, "M_ID", "T26-PC-TWO")
                        f.CmdSave.PerformClick()
                        Assert.Equal(2, Rows("select m_id from mactbl where m_id like 'T26-PC-%'").Count)
                        f = OpenFrom(Of Macid)(m.MacidSettingToolStripMenuItem)
-                       dt = CType(f.DgvMac.DataSource, DataTable)
-                       dt.Rows.Cast(Of DataRow)().First(Function(r) Trim(CStr(r("M_ID"))) = "T26-PC-ONE").Delete()
+                       ' The row selected and Delete pressed, as the grid takes the key.
+                       Dim one = f.DgvMac.Rows.Cast(Of DataGridViewRow)().First(Function(r) Trim(RnullS(r.Cells("M_ID").Value)) = "T26-PC-ONE")
+                       f.DgvMac.CurrentCell = one.Cells("M_ID")
+                       one.Selected = True
+                       GetType(DataGridView).GetMethod("ProcessDeleteKey", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.DgvMac, New Object() {Keys.Delete})
                        f.CmdSave.PerformClick()
                        Dim left = Rows("select m_id from mactbl where m_id like 'T26-PC-%'")
                        Assert.Equal(1, left.Count)

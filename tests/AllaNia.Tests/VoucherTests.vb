@@ -136,12 +136,15 @@ Public Class VoucherTests
                    Call_(f, "TxtCode_Validating", f.TxtCode, New CancelEventArgs())
                    f.CmbOpt.SelectedIndex = 1
                    f.CmdShow.PerformClick()
-                   Dim t = CType(f.DgvChq.DataSource, DataTable)
-                   Dim r = t.Rows.Cast(Of DataRow)().SingleOrDefault(Function(x) x("VouNo").ToString() = "05 " & vn)
+                   Dim r = f.DgvChq.Rows.Cast(Of DataGridViewRow)().SingleOrDefault(Function(x) CStr(x.Cells("VouNo").Value) = "05 " & vn)
                    Assert.True(r IsNot Nothing, "voucher 05 " & vn & " not listed; messages: " & String.Join(" | ", Ui.Messages))
                    Dim cl = New Date(2027, 1, 7)
-                   r("Cleared") = True
-                   r("ClDate") = cl
+                   TypeCell(f.DgvChq, r.Index, "ClDate", "07 Jan 2027")
+                   ' The tick, as a click on the box gives it: the box's value changes and the grid hears of it.
+                   f.DgvChq.CurrentCell = r.Cells("Cleared")
+                   f.DgvChq.BeginEdit(True)
+                   CType(r.Cells("Cleared"), IDataGridViewEditingCell).EditingCellFormattedValue = True
+                   f.DgvChq.NotifyCurrentCellDirty(True)
                    f.CmdSave.PerformClick()
                    Dim led = Q("select le_cdt from ledger where le_vtyp='05' and le_vn=" & vn & " and le_cod='BANK1'")
                    Assert.Equal(cl, CDate(led.Rows(0)(0)).Date)
