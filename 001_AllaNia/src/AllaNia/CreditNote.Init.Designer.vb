@@ -164,6 +164,7 @@ Partial Class CreditNote
         '
         Me.DtlPanel.Controls.Add(Me.Label1)
         Me.DtlPanel.Controls.Add(Me.Label33)
+        Me.DtlPanel.Controls.Add(Me.txtorderno)
         Me.DtlPanel.Controls.Add(Me.Label3)
         Me.DtlPanel.Controls.Add(Me.TxtCrCode)
         Me.DtlPanel.Controls.Add(Me.LblCrcode)
@@ -228,7 +229,7 @@ Partial Class CreditNote
         '
         Me.TxtRc.Font = New System.Drawing.Font("Segoe UI Semibold", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.TxtRc.ForeColor = System.Drawing.Color.Black
-        Me.TxtRc.Location = New System.Drawing.Point(128, 41)
+        Me.TxtRc.Location = New System.Drawing.Point(128, 69)
         Me.TxtRc.Name = "TxtRc"
         Me.TxtRc.Size = New System.Drawing.Size(96, 23)
         Me.TxtRc.TabIndex = 4
@@ -238,7 +239,7 @@ Partial Class CreditNote
         Me.Label13.AutoSize = True
         Me.Label13.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label13.ForeColor = System.Drawing.Color.Black
-        Me.Label13.Location = New System.Drawing.Point(36, 44)
+        Me.Label13.Location = New System.Drawing.Point(36, 72)
         Me.Label13.Name = "Label13"
         Me.Label13.Size = New System.Drawing.Size(76, 17)
         Me.Label13.TabIndex = 31
@@ -314,11 +315,11 @@ Partial Class CreditNote
         Me.Label2.AutoSize = True
         Me.Label2.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label2.ForeColor = System.Drawing.Color.Black
-        Me.Label2.Location = New System.Drawing.Point(36, 69)
+        Me.Label2.Location = New System.Drawing.Point(509, 72)
         Me.Label2.Name = "Label2"
         Me.Label2.Size = New System.Drawing.Size(83, 17)
         Me.Label2.TabIndex = 181
-        Me.Label2.Text = "Order Date"
+        Me.Label2.Text = "Bill No"
         '
         'LblBranch
         '
@@ -347,16 +348,17 @@ Partial Class CreditNote
         '
         'txtorderno
         '
-        Me.txtorderno.Location = New System.Drawing.Point(8, 8)
+        Me.txtorderno.Location = New System.Drawing.Point(590, 69)
         Me.txtorderno.Name = "txtorderno"
-        Me.txtorderno.Size = New System.Drawing.Size(120, 22)
+        Me.txtorderno.Size = New System.Drawing.Size(121, 23)
+        Me.txtorderno.TabIndex = 6
         '
         'LblRc
         '
         Me.LblRc.BackColor = System.Drawing.Color.WhiteSmoke
         Me.LblRc.Font = New System.Drawing.Font("Segoe UI Semibold", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LblRc.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
-        Me.LblRc.Location = New System.Drawing.Point(227, 41)
+        Me.LblRc.Location = New System.Drawing.Point(227, 69)
         Me.LblRc.Name = "LblRc"
         Me.LblRc.ReadOnly = True
         Me.LblRc.Size = New System.Drawing.Size(261, 23)
@@ -390,9 +392,9 @@ Partial Class CreditNote
         '
         Me.TxtCrCode.Font = New System.Drawing.Font("Segoe UI Semibold", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.TxtCrCode.ForeColor = System.Drawing.Color.Black
-        Me.TxtCrCode.Location = New System.Drawing.Point(92, 42)
+        Me.TxtCrCode.Location = New System.Drawing.Point(128, 41)
         Me.TxtCrCode.Name = "TxtCrCode"
-        Me.TxtCrCode.Size = New System.Drawing.Size(124, 23)
+        Me.TxtCrCode.Size = New System.Drawing.Size(96, 23)
         Me.TxtCrCode.TabIndex = 2
         '
         'PanelMain
@@ -1562,11 +1564,11 @@ Partial Class CreditNote
         Me.Label33.AutoSize = True
         Me.Label33.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label33.ForeColor = System.Drawing.Color.Black
-        Me.Label33.Location = New System.Drawing.Point(15, 41)
+        Me.Label33.Location = New System.Drawing.Point(36, 44)
         Me.Label33.Name = "Label33"
         Me.Label33.Size = New System.Drawing.Size(51, 17)
         Me.Label33.TabIndex = 175
-        Me.Label33.Text = "Job No"
+        Me.Label33.Text = "Customer"
         Me.Label33.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
         'CreditNote
@@ -1583,7 +1585,6 @@ Partial Class CreditNote
         Me.Controls.Add(Me.TxtShip1)
         Me.Controls.Add(Me.Label9)
         Me.Controls.Add(Me.TxtShip3)
-        Me.Controls.Add(Me.txtorderno)
         Me.Controls.Add(Me.PanelMain)
         Me.Controls.Add(Me.PnlHeader)
         Me.Controls.Add(Me.LblBillno)
