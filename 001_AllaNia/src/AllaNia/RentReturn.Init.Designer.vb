@@ -109,10 +109,10 @@ Partial Class RentReturn
         'KtFlex1
         '
         Me.KtFlex1.Enabled = True
-        Me.KtFlex1.Location = New System.Drawing.Point(4, 144)
+        Me.KtFlex1.Location = New System.Drawing.Point(4, 168)
         Me.KtFlex1.Name = "KtFlex1"
-        Me.KtFlex1.Size = New System.Drawing.Size(1029, 275)
-        Me.KtFlex1.TabIndex = 25
+        Me.KtFlex1.Size = New System.Drawing.Size(980, 252)
+        Me.KtFlex1.TabIndex = 1
         '
         'Label1
         '
@@ -128,16 +128,32 @@ Partial Class RentReturn
         '
         'DtlPanel
         '
-        Me.DtlPanel.Controls.Add(Me.Label3)
-        Me.DtlPanel.Controls.Add(Me.Label13)
-        Me.DtlPanel.Controls.Add(Me.Label8)
         Me.DtlPanel.Controls.Add(Me.LblBranchCap)
-        Me.DtlPanel.Controls.Add(Me.Label2)
-        Me.DtlPanel.Controls.Add(Me.LblBranch)
         Me.DtlPanel.Controls.Add(Me.txtBranch)
+        Me.DtlPanel.Controls.Add(Me.LblBranch)
+        Me.DtlPanel.Controls.Add(Me.Label3)
+        Me.DtlPanel.Controls.Add(Me.txtorderno)
+        Me.DtlPanel.Controls.Add(Me.Label8)
+        Me.DtlPanel.Controls.Add(Me.DtpBdt)
+        Me.DtlPanel.Controls.Add(Me.Label2)
+        Me.DtlPanel.Controls.Add(Me.TxtLoc)
+        Me.DtlPanel.Controls.Add(Me.LblLoc)
+        Me.DtlPanel.Controls.Add(Me.Label5)
+        Me.DtlPanel.Controls.Add(Me.CmbRtyp)
+        Me.DtlPanel.Controls.Add(Me.Label6)
+        Me.DtlPanel.Controls.Add(Me.TxtDuration)
+        Me.DtlPanel.Controls.Add(Me.LblDuration)
+        Me.DtlPanel.Controls.Add(Me.Label13)
+        Me.DtlPanel.Controls.Add(Me.TxtName)
+        Me.DtlPanel.Controls.Add(Me.Label4)
+        Me.DtlPanel.Controls.Add(Me.TxtMob)
+        Me.DtlPanel.Controls.Add(Me.Label7)
+        Me.DtlPanel.Controls.Add(Me.TxtShip1)
+        Me.DtlPanel.Controls.Add(Me.TxtShip2)
+        Me.DtlPanel.Controls.Add(Me.TxtShip3)
         Me.DtlPanel.Location = New System.Drawing.Point(0, 0)
         Me.DtlPanel.Name = "DtlPanel"
-        Me.DtlPanel.Size = New System.Drawing.Size(839, 137)
+        Me.DtlPanel.Size = New System.Drawing.Size(980, 165)
         Me.DtlPanel.TabIndex = 0
         '
         'TxtShip1
@@ -147,50 +163,52 @@ Partial Class RentReturn
         Me.TxtShip1.Font = New System.Drawing.Font("Calibri", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.TxtShip1.ForeColor = System.Drawing.Color.RoyalBlue
         Me.TxtShip1.HideSelection = False
-        Me.TxtShip1.Location = New System.Drawing.Point(398, 53)
+        Me.TxtShip1.Location = New System.Drawing.Point(590, 72)
         Me.TxtShip1.MaxLength = 50
         Me.TxtShip1.Name = "TxtShip1"
-        Me.TxtShip1.Size = New System.Drawing.Size(455, 23)
-        Me.TxtShip1.TabIndex = 4
+        Me.TxtShip1.Size = New System.Drawing.Size(380, 23)
+        Me.TxtShip1.TabIndex = 8
         '
         'TxtLoc
         '
-        Me.TxtLoc.Location = New System.Drawing.Point(8, 8)
+        Me.TxtLoc.Location = New System.Drawing.Point(92, 42)
         Me.TxtLoc.Name = "TxtLoc"
-        Me.TxtLoc.Size = New System.Drawing.Size(120, 22)
+        Me.TxtLoc.TabIndex = 3
+        Me.TxtLoc.Size = New System.Drawing.Size(128, 23)
         '
         'Label13
         '
         Me.Label13.AutoSize = True
         Me.Label13.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label13.ForeColor = System.Drawing.Color.Black
-        Me.Label13.Location = New System.Drawing.Point(21, 100)
+        Me.Label13.Location = New System.Drawing.Point(10, 75)
         Me.Label13.Name = "Label13"
+        Me.Label13.Visible = True
         Me.Label13.Size = New System.Drawing.Size(65, 17)
         Me.Label13.TabIndex = 31
-        Me.Label13.Text = "Sales Rep"
+        Me.Label13.Text = "Name"
         Me.Label13.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
         'Label9
         '
         Me.Label9.AutoSize = True
         Me.Label9.BackColor = System.Drawing.Color.Transparent
-        Me.Label9.Font = New System.Drawing.Font("Calibri", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label9.ForeColor = System.Drawing.Color.DimGray
-        Me.Label9.Location = New System.Drawing.Point(327, 19)
+        Me.Label9.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label9.ForeColor = System.Drawing.Color.Black
+        Me.Label9.Location = New System.Drawing.Point(420, 431)
         Me.Label9.Name = "Label9"
         Me.Label9.Size = New System.Drawing.Size(52, 19)
         Me.Label9.TabIndex = 128
-        Me.Label9.Text = "Points"
+        Me.Label9.Text = "A/C"
         Me.Label9.TextAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.Label9.Visible = False
+        Me.Label9.Visible = True
         '
         'Label8
         '
         Me.Label8.AutoSize = True
         Me.Label8.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label8.ForeColor = System.Drawing.Color.Black
-        Me.Label8.Location = New System.Drawing.Point(50, 73)
+        Me.Label8.Location = New System.Drawing.Point(720, 15)
         Me.Label8.Name = "Label8"
         Me.Label8.Size = New System.Drawing.Size(36, 17)
         Me.Label8.TabIndex = 32
@@ -200,22 +218,22 @@ Partial Class RentReturn
         '
         Me.Label5.AutoSize = True
         Me.Label5.BackColor = System.Drawing.Color.Transparent
-        Me.Label5.Font = New System.Drawing.Font("Calibri", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label5.ForeColor = System.Drawing.Color.DimGray
-        Me.Label5.Location = New System.Drawing.Point(27, 56)
+        Me.Label5.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label5.ForeColor = System.Drawing.Color.Black
+        Me.Label5.Location = New System.Drawing.Point(500, 45)
         Me.Label5.Name = "Label5"
         Me.Label5.Size = New System.Drawing.Size(74, 19)
         Me.Label5.TabIndex = 167
-        Me.Label5.Text = "Password"
+        Me.Label5.Text = "Type"
         Me.Label5.TextAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.Label5.Visible = False
+        Me.Label5.Visible = True
         '
         'LblBranchCap
         '
         Me.LblBranchCap.AutoSize = True
         Me.LblBranchCap.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LblBranchCap.ForeColor = System.Drawing.Color.Black
-        Me.LblBranchCap.Location = New System.Drawing.Point(36, 15)
+        Me.LblBranchCap.Location = New System.Drawing.Point(10, 15)
         Me.LblBranchCap.Name = "LblBranchCap"
         Me.LblBranchCap.Size = New System.Drawing.Size(50, 17)
         Me.LblBranchCap.TabIndex = 32
@@ -228,7 +246,7 @@ Partial Class RentReturn
         Me.Label2.AutoSize = True
         Me.Label2.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label2.ForeColor = System.Drawing.Color.Black
-        Me.Label2.Location = New System.Drawing.Point(19, 46)
+        Me.Label2.Location = New System.Drawing.Point(10, 45)
         Me.Label2.Name = "Label2"
         Me.Label2.Size = New System.Drawing.Size(59, 17)
         Me.Label2.TabIndex = 32
@@ -254,23 +272,26 @@ Partial Class RentReturn
         Me.TxtShip3.Font = New System.Drawing.Font("Calibri", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.TxtShip3.ForeColor = System.Drawing.Color.RoyalBlue
         Me.TxtShip3.HideSelection = False
-        Me.TxtShip3.Location = New System.Drawing.Point(398, 101)
+        Me.TxtShip3.Location = New System.Drawing.Point(590, 132)
         Me.TxtShip3.MaxLength = 50
         Me.TxtShip3.Name = "TxtShip3"
-        Me.TxtShip3.Size = New System.Drawing.Size(455, 23)
-        Me.TxtShip3.TabIndex = 6
+        Me.TxtShip3.Size = New System.Drawing.Size(380, 23)
+        Me.TxtShip3.TabIndex = 10
         '
         'txtorderno
         '
-        Me.txtorderno.Location = New System.Drawing.Point(8, 8)
+        Me.txtorderno.Location = New System.Drawing.Point(590, 12)
         Me.txtorderno.Name = "txtorderno"
-        Me.txtorderno.Size = New System.Drawing.Size(120, 22)
+        Me.txtorderno.TabIndex = 1
+        Me.txtorderno.Size = New System.Drawing.Size(120, 23)
         '
         'LblLoc
         '
-        Me.LblLoc.Location = New System.Drawing.Point(138, 8)
+        Me.LblLoc.Location = New System.Drawing.Point(227, 42)
         Me.LblLoc.Name = "LblLoc"
-        Me.LblLoc.Size = New System.Drawing.Size(120, 22)
+        Me.LblLoc.TabStop = False
+        Me.LblLoc.ReadOnly = True
+        Me.LblLoc.Size = New System.Drawing.Size(256, 23)
         '
         'txtBranch
         '
@@ -290,30 +311,35 @@ Partial Class RentReturn
         Me.TxtMob.Font = New System.Drawing.Font("Calibri", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.TxtMob.ForeColor = System.Drawing.Color.RoyalBlue
         Me.TxtMob.HideSelection = False
-        Me.TxtMob.Location = New System.Drawing.Point(59, 22)
+        Me.TxtMob.Location = New System.Drawing.Point(92, 102)
         Me.TxtMob.MaxLength = 20
         Me.TxtMob.Name = "TxtMob"
-        Me.TxtMob.Size = New System.Drawing.Size(164, 27)
-        Me.TxtMob.TabIndex = 0
-        Me.TxtMob.Visible = False
+        Me.TxtMob.Size = New System.Drawing.Size(160, 27)
+        Me.TxtMob.TabIndex = 7
+        Me.TxtMob.Visible = True
         '
         'PanelMain
         '
-        Me.PanelMain.Controls.Add(Me.BtnCancel)
-        Me.PanelMain.Controls.Add(Me.BtnCopy)
-        Me.PanelMain.Controls.Add(Me.Label14)
-        Me.PanelMain.Controls.Add(Me.Lbltot)
-        Me.PanelMain.Controls.Add(Me.Label12)
-        Me.PanelMain.Controls.Add(Me.KtFlex1)
-        Me.PanelMain.AccessibleName = ""
-        Me.PanelMain.BackColor = System.Drawing.Color.White
-        Me.PanelMain.Controls.Add(Me.BtnPrint)
-        Me.PanelMain.Controls.Add(Me.PanelStock)
-        Me.PanelMain.Controls.Add(Me.btnexit)
         Me.PanelMain.Controls.Add(Me.DgvOffer)
+        Me.PanelMain.Controls.Add(Me.PanelStock)
+        Me.PanelMain.Controls.Add(Me.DtlPanel)
+        Me.PanelMain.Controls.Add(Me.KtFlex1)
+        Me.PanelMain.Controls.Add(Me.Label12)
+        Me.PanelMain.Controls.Add(Me.Lbltot)
+        Me.PanelMain.Controls.Add(Me.Label14)
+        Me.PanelMain.Controls.Add(Me.TxtAdvance)
+        Me.PanelMain.Controls.Add(Me.Label9)
+        Me.PanelMain.Controls.Add(Me.TxtAccod)
+        Me.PanelMain.Controls.Add(Me.LblAccod)
         Me.PanelMain.Controls.Add(Me.Label16)
         Me.PanelMain.Controls.Add(Me.LblNet)
-        Me.PanelMain.Controls.Add(Me.DtlPanel)
+        Me.PanelMain.Controls.Add(Me.BtnCancel)
+        Me.PanelMain.Controls.Add(Me.BtnPending)
+        Me.PanelMain.Controls.Add(Me.BtnPrint)
+        Me.PanelMain.Controls.Add(Me.BtnCopy)
+        Me.PanelMain.Controls.Add(Me.btnexit)
+        Me.PanelMain.AccessibleName = ""
+        Me.PanelMain.BackColor = System.Drawing.Color.White
         Me.PanelMain.Location = New System.Drawing.Point(8, 54)
         Me.PanelMain.Name = "PanelMain"
         Me.PanelMain.Size = New System.Drawing.Size(994, 571)
@@ -371,6 +397,7 @@ Partial Class RentReturn
         Me.BtnHeaderClose.ImageAlign = System.Drawing.ContentAlignment.BottomRight
         Me.BtnHeaderClose.Location = New System.Drawing.Point(984, 5)
         Me.BtnHeaderClose.Name = "BtnHeaderClose"
+        Me.BtnHeaderClose.CausesValidation = False
         Me.BtnHeaderClose.Size = New System.Drawing.Size(23, 14)
         Me.BtnHeaderClose.TabIndex = 33
         Me.BtnHeaderClose.TabStop = False
@@ -383,79 +410,80 @@ Partial Class RentReturn
         Me.TxtShip2.Font = New System.Drawing.Font("Calibri", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.TxtShip2.ForeColor = System.Drawing.Color.RoyalBlue
         Me.TxtShip2.HideSelection = False
-        Me.TxtShip2.Location = New System.Drawing.Point(398, 79)
+        Me.TxtShip2.Location = New System.Drawing.Point(590, 102)
         Me.TxtShip2.MaxLength = 50
         Me.TxtShip2.Name = "TxtShip2"
-        Me.TxtShip2.Size = New System.Drawing.Size(455, 23)
-        Me.TxtShip2.TabIndex = 5
+        Me.TxtShip2.Size = New System.Drawing.Size(380, 23)
+        Me.TxtShip2.TabIndex = 9
         '
         'Label16
         '
         Me.Label16.AutoSize = True
         Me.Label16.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label16.ForeColor = System.Drawing.Color.Black
-        Me.Label16.Location = New System.Drawing.Point(581, 484)
+        Me.Label16.Location = New System.Drawing.Point(765, 431)
         Me.Label16.Name = "Label16"
         Me.Label16.Size = New System.Drawing.Size(84, 17)
         Me.Label16.TabIndex = 32
         Me.Label16.Text = "Net Amount"
-        Me.Label16.Visible = False
+        Me.Label16.Visible = True
         '
         'Label12
         '
         Me.Label12.AutoSize = True
         Me.Label12.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label12.ForeColor = System.Drawing.Color.Black
-        Me.Label12.Location = New System.Drawing.Point(1, 476)
+        Me.Label12.Location = New System.Drawing.Point(10, 431)
         Me.Label12.Name = "Label12"
         Me.Label12.Size = New System.Drawing.Size(37, 17)
         Me.Label12.TabIndex = 32
         Me.Label12.Text = "Total"
-        Me.Label12.Visible = False
+        Me.Label12.Visible = True
         '
         'LblNet
         '
         Me.LblNet.Font = New System.Drawing.Font("Segoe UI Semibold", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LblNet.ForeColor = System.Drawing.Color.Black
-        Me.LblNet.Location = New System.Drawing.Point(673, 481)
+        Me.LblNet.Location = New System.Drawing.Point(860, 428)
         Me.LblNet.Name = "LblNet"
         Me.LblNet.ReadOnly = True
-        Me.LblNet.Size = New System.Drawing.Size(157, 23)
+        Me.LblNet.Size = New System.Drawing.Size(120, 23)
         Me.LblNet.TabIndex = 33
         Me.LblNet.TabStop = False
         Me.LblNet.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
-        Me.LblNet.Visible = False
+        Me.LblNet.Visible = True
         '
         'Lbltot
         '
         Me.Lbltot.Font = New System.Drawing.Font("Segoe UI Semibold", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Lbltot.ForeColor = System.Drawing.Color.Black
-        Me.Lbltot.Location = New System.Drawing.Point(93, 472)
+        Me.Lbltot.Location = New System.Drawing.Point(92, 428)
         Me.Lbltot.Name = "Lbltot"
         Me.Lbltot.ReadOnly = True
-        Me.Lbltot.Size = New System.Drawing.Size(157, 23)
+        Me.Lbltot.Size = New System.Drawing.Size(120, 23)
         Me.Lbltot.TabIndex = 33
         Me.Lbltot.TabStop = False
         Me.Lbltot.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
-        Me.Lbltot.Visible = False
+        Me.Lbltot.Visible = True
         '
         'TxtAdvance
         '
-        Me.TxtAdvance.Location = New System.Drawing.Point(268, 8)
+        Me.TxtAdvance.Location = New System.Drawing.Point(305, 428)
         Me.TxtAdvance.Name = "TxtAdvance"
-        Me.TxtAdvance.Size = New System.Drawing.Size(120, 22)
+        Me.TxtAdvance.TabIndex = 2
+        Me.TxtAdvance.Size = New System.Drawing.Size(100, 23)
         '
         'Label14
         '
         Me.Label14.AutoSize = True
         Me.Label14.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label14.ForeColor = System.Drawing.Color.Black
-        Me.Label14.Location = New System.Drawing.Point(1, 503)
+        Me.Label14.Location = New System.Drawing.Point(230, 431)
         Me.Label14.Name = "Label14"
         Me.Label14.Size = New System.Drawing.Size(61, 17)
         Me.Label14.TabIndex = 32
-        Me.Label14.Text = "Discount"
-        Me.Label14.Visible = False
+        Me.Label14.Text = "Advance"
+        Me.Label14.Visible = True
         '
         'DgvOffer
         '
@@ -535,11 +563,11 @@ Partial Class RentReturn
         '
         'BtnPending
         '
-        Me.BtnPending.Location = New System.Drawing.Point(8, 8)
+        Me.BtnPending.Location = New System.Drawing.Point(101, 472)
         Me.BtnPending.Name = "BtnPending"
-        Me.BtnPending.Size = New System.Drawing.Size(80, 30)
+        Me.BtnPending.CausesValidation = False
+        Me.BtnPending.Size = New System.Drawing.Size(87, 39)
         Me.BtnPending.Text = "Pending"
-        Me.Controls.Add(Me.BtnPending)
         '
         'BtnCopy
         '
@@ -548,12 +576,13 @@ Partial Class RentReturn
         Me.BtnCopy.Font = New System.Drawing.Font("Segoe UI Semibold", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.BtnCopy.ForeColor = System.Drawing.Color.White
         Me.BtnCopy.ImageAlign = System.Drawing.ContentAlignment.BottomRight
-        Me.BtnCopy.Location = New System.Drawing.Point(526, 521)
+        Me.BtnCopy.Location = New System.Drawing.Point(136, 521)
         Me.BtnCopy.Name = "BtnCopy"
-        Me.BtnCopy.Size = New System.Drawing.Size(97, 47)
+        Me.BtnCopy.CausesValidation = False
+        Me.BtnCopy.Size = New System.Drawing.Size(121, 47)
         Me.BtnCopy.TabIndex = 340
         Me.BtnCopy.TabStop = False
-        Me.BtnCopy.Text = "Print"
+        Me.BtnCopy.Text = "Copy"
         Me.BtnCopy.UseVisualStyleBackColor = False
         '
         'BtnCancel
@@ -579,10 +608,10 @@ Partial Class RentReturn
         Me.BtnPrint.Font = New System.Drawing.Font("Segoe UI Semibold", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.BtnPrint.ForeColor = System.Drawing.Color.White
         Me.BtnPrint.ImageAlign = System.Drawing.ContentAlignment.BottomCenter
-        Me.BtnPrint.Location = New System.Drawing.Point(158, 521)
+        Me.BtnPrint.Location = New System.Drawing.Point(11, 521)
         Me.BtnPrint.Name = "BtnPrint"
         Me.BtnPrint.Size = New System.Drawing.Size(121, 47)
-        Me.BtnPrint.TabIndex = 175
+        Me.BtnPrint.TabIndex = 4
         Me.BtnPrint.TabStop = False
         Me.BtnPrint.Text = "Print"
         Me.BtnPrint.UseVisualStyleBackColor = False
@@ -594,8 +623,9 @@ Partial Class RentReturn
         Me.btnexit.Font = New System.Drawing.Font("Segoe UI Semibold", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.btnexit.ForeColor = System.Drawing.Color.White
         Me.btnexit.ImageAlign = System.Drawing.ContentAlignment.BottomRight
-        Me.btnexit.Location = New System.Drawing.Point(412, 521)
+        Me.btnexit.Location = New System.Drawing.Point(261, 521)
         Me.btnexit.Name = "btnexit"
+        Me.btnexit.CausesValidation = False
         Me.btnexit.Size = New System.Drawing.Size(121, 47)
         Me.btnexit.TabIndex = 54
         Me.btnexit.TabStop = False
@@ -655,147 +685,159 @@ Partial Class RentReturn
         Me.CmbRtyp.ForeColor = System.Drawing.Color.MidnightBlue
         Me.CmbRtyp.FormattingEnabled = True
         Me.CmbRtyp.Items.AddRange(New Object() {"Retail", "Wholesale", "Contract"})
-        Me.CmbRtyp.Location = New System.Drawing.Point(226, 17)
+        Me.CmbRtyp.Location = New System.Drawing.Point(590, 42)
         Me.CmbRtyp.Name = "CmbRtyp"
-        Me.CmbRtyp.Size = New System.Drawing.Size(162, 27)
-        Me.CmbRtyp.TabIndex = 2
+        Me.CmbRtyp.Size = New System.Drawing.Size(120, 27)
+        Me.CmbRtyp.TabIndex = 4
         '
         'Label4
         '
         Me.Label4.AutoSize = True
         Me.Label4.BackColor = System.Drawing.Color.Transparent
-        Me.Label4.Font = New System.Drawing.Font("Calibri", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label4.ForeColor = System.Drawing.Color.DimGray
-        Me.Label4.Location = New System.Drawing.Point(16, 23)
+        Me.Label4.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label4.ForeColor = System.Drawing.Color.Black
+        Me.Label4.Location = New System.Drawing.Point(10, 105)
         Me.Label4.Name = "Label4"
         Me.Label4.Size = New System.Drawing.Size(76, 19)
         Me.Label4.TabIndex = 168
-        Me.Label4.Text = "Scan Card"
+        Me.Label4.Text = "Mobile"
         Me.Label4.TextAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.Label4.Visible = False
+        Me.Label4.Visible = True
         '
         'DtpBdt
         '
-        Me.DtpBdt.Location = New System.Drawing.Point(398, 8)
+        Me.DtpBdt.Location = New System.Drawing.Point(770, 12)
         Me.DtpBdt.Name = "DtpBdt"
-        Me.DtpBdt.Size = New System.Drawing.Size(110, 22)
+        Me.DtpBdt.TabIndex = 2
+        Me.DtpBdt.Size = New System.Drawing.Size(150, 23)
         '
         'TxtName
         '
-        Me.TxtName.Location = New System.Drawing.Point(528, 8)
+        Me.TxtName.Location = New System.Drawing.Point(92, 72)
         Me.TxtName.Name = "TxtName"
-        Me.TxtName.Size = New System.Drawing.Size(120, 22)
+        Me.TxtName.TabIndex = 6
+        Me.TxtName.Size = New System.Drawing.Size(391, 23)
         '
         'Label6
         '
         Me.Label6.AutoSize = True
         Me.Label6.BackColor = System.Drawing.Color.Transparent
-        Me.Label6.Font = New System.Drawing.Font("Calibri", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label6.ForeColor = System.Drawing.Color.DimGray
-        Me.Label6.Location = New System.Drawing.Point(27, 56)
+        Me.Label6.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label6.ForeColor = System.Drawing.Color.Black
+        Me.Label6.Location = New System.Drawing.Point(720, 45)
         Me.Label6.Name = "Label6"
         Me.Label6.Size = New System.Drawing.Size(74, 19)
         Me.Label6.TabIndex = 167
-        Me.Label6.Text = "Password"
+        Me.Label6.Text = "Duration"
         Me.Label6.TextAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.Label6.Visible = False
+        Me.Label6.Visible = True
         '
         'Label3
         '
         Me.Label3.AutoSize = True
         Me.Label3.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label3.ForeColor = System.Drawing.Color.Black
-        Me.Label3.Location = New System.Drawing.Point(528, 47)
+        Me.Label3.Location = New System.Drawing.Point(500, 15)
         Me.Label3.Name = "Label3"
+        Me.Label3.Visible = True
         Me.Label3.Size = New System.Drawing.Size(30, 17)
         Me.Label3.TabIndex = 179
-        Me.Label3.Text = "Qty"
+        Me.Label3.Text = "Order No"
         Me.Label3.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
         'LblDuration
         '
-        Me.LblDuration.Location = New System.Drawing.Point(658, 8)
+        Me.LblDuration.Location = New System.Drawing.Point(866, 45)
         Me.LblDuration.Name = "LblDuration"
-        Me.LblDuration.Size = New System.Drawing.Size(100, 20)
+        Me.LblDuration.Size = New System.Drawing.Size(90, 20)
         Me.LblDuration.Text = "Duration"
         '
         'TxtDuration
         '
-        Me.TxtDuration.Location = New System.Drawing.Point(8, 38)
+        Me.TxtDuration.Location = New System.Drawing.Point(800, 42)
         Me.TxtDuration.Name = "TxtDuration"
-        Me.TxtDuration.Size = New System.Drawing.Size(120, 22)
+        Me.TxtDuration.TabIndex = 5
+        Me.TxtDuration.Size = New System.Drawing.Size(60, 23)
         '
         'PnlDoc
         '
-        Me.PnlDoc.Location = New System.Drawing.Point(268, 38)
+        Me.PnlDoc.Controls.Add(Me.Dgv)
+        Me.PnlDoc.Controls.Add(Me.CmdDclose)
+        Me.PnlDoc.Location = New System.Drawing.Point(150, 150)
         Me.PnlDoc.Name = "PnlDoc"
-        Me.PnlDoc.Size = New System.Drawing.Size(400, 200)
+        Me.PnlDoc.BackColor = System.Drawing.Color.White
+        Me.PnlDoc.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.PnlDoc.Size = New System.Drawing.Size(620, 300)
         Me.PnlDoc.Visible = False
         '
         'CmdDclose
         '
-        Me.CmdDclose.Location = New System.Drawing.Point(398, 38)
+        Me.CmdDclose.Location = New System.Drawing.Point(10, 252)
         Me.CmdDclose.Name = "CmdDclose"
-        Me.CmdDclose.Size = New System.Drawing.Size(80, 30)
-        Me.CmdDclose.Text = "Dclose"
+        Me.CmdDclose.Size = New System.Drawing.Size(100, 35)
+        Me.CmdDclose.Text = "Close"
         '
         'Dgv
         '
-        Me.Dgv.Location = New System.Drawing.Point(8, 68)
+        Me.Dgv.Location = New System.Drawing.Point(10, 10)
         Me.Dgv.Name = "Dgv"
-        Me.Dgv.Size = New System.Drawing.Size(400, 150)
+        Me.Dgv.Size = New System.Drawing.Size(598, 230)
         '
         'OpenFileDialog1
         '
         '
         'LblAccod
         '
-        Me.LblAccod.Location = New System.Drawing.Point(268, 68)
+        Me.LblAccod.Location = New System.Drawing.Point(565, 428)
         Me.LblAccod.Name = "LblAccod"
-        Me.LblAccod.Size = New System.Drawing.Size(120, 22)
+        Me.LblAccod.TabStop = False
+        Me.LblAccod.ReadOnly = True
+        Me.LblAccod.Size = New System.Drawing.Size(190, 23)
         '
         'TxtAccod
         '
-        Me.TxtAccod.Location = New System.Drawing.Point(398, 68)
+        Me.TxtAccod.Location = New System.Drawing.Point(460, 428)
         Me.TxtAccod.Name = "TxtAccod"
-        Me.TxtAccod.Size = New System.Drawing.Size(120, 22)
+        Me.TxtAccod.TabIndex = 3
+        Me.TxtAccod.Size = New System.Drawing.Size(100, 23)
         '
         'Label7
         '
         Me.Label7.AutoSize = True
         Me.Label7.BackColor = System.Drawing.Color.Transparent
-        Me.Label7.Font = New System.Drawing.Font("Calibri", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label7.ForeColor = System.Drawing.Color.DimGray
-        Me.Label7.Location = New System.Drawing.Point(16, 23)
+        Me.Label7.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label7.ForeColor = System.Drawing.Color.Black
+        Me.Label7.Location = New System.Drawing.Point(500, 75)
         Me.Label7.Name = "Label7"
         Me.Label7.Size = New System.Drawing.Size(76, 19)
         Me.Label7.TabIndex = 168
-        Me.Label7.Text = "Scan Card"
+        Me.Label7.Text = "Address"
         Me.Label7.TextAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.Label7.Visible = False
+        Me.Label7.Visible = True
         '
         'PnlPending
         '
-        Me.PnlPending.Location = New System.Drawing.Point(138, 8)
+        Me.PnlPending.Controls.Add(Me.DgvPending)
+        Me.PnlPending.Controls.Add(Me.BtnPclose)
+        Me.PnlPending.Location = New System.Drawing.Point(40, 120)
         Me.PnlPending.Name = "PnlPending"
-        Me.PnlPending.Size = New System.Drawing.Size(400, 200)
+        Me.PnlPending.BackColor = System.Drawing.Color.White
+        Me.PnlPending.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.PnlPending.Size = New System.Drawing.Size(930, 400)
         Me.PnlPending.Visible = False
-        Me.Controls.Add(Me.PnlPending)
         '
         'DgvPending
         '
-        Me.DgvPending.Location = New System.Drawing.Point(268, 8)
+        Me.DgvPending.Location = New System.Drawing.Point(10, 10)
         Me.DgvPending.Name = "DgvPending"
-        Me.DgvPending.Size = New System.Drawing.Size(400, 150)
-        Me.PnlPending.Controls.Add(Me.DgvPending)
+        Me.DgvPending.Size = New System.Drawing.Size(908, 330)
         '
         'BtnPclose
         '
-        Me.BtnPclose.Location = New System.Drawing.Point(398, 8)
+        Me.BtnPclose.Location = New System.Drawing.Point(10, 350)
         Me.BtnPclose.Name = "BtnPclose"
-        Me.BtnPclose.Size = New System.Drawing.Size(80, 30)
-        Me.BtnPclose.Text = "Pclose"
-        Me.PnlPending.Controls.Add(Me.BtnPclose)
+        Me.BtnPclose.Size = New System.Drawing.Size(100, 35)
+        Me.BtnPclose.Text = "Close"
         '
         'GrpCopy
         '
@@ -1022,39 +1064,18 @@ Partial Class RentReturn
         Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(72, Byte), Integer), CType(CType(103, Byte), Integer), CType(CType(170, Byte), Integer))
         Me.CausesValidation = False
         Me.ClientSize = New System.Drawing.Size(1014, 628)
-        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
-        Me.KeyPreview = True
-        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Controls.Add(Me.GrpCopy)
+        Me.Controls.Add(Me.PnlDoc)
+        Me.Controls.Add(Me.PnlPending)
         Me.Controls.Add(Me.Label1)
-        Me.Controls.Add(Me.TxtShip1)
-        Me.Controls.Add(Me.TxtLoc)
-        Me.Controls.Add(Me.Label9)
-        Me.Controls.Add(Me.Label5)
-        Me.Controls.Add(Me.TxtShip3)
-        Me.Controls.Add(Me.txtorderno)
-        Me.Controls.Add(Me.LblLoc)
-        Me.Controls.Add(Me.TxtMob)
-        Me.Controls.Add(Me.PanelMain)
-        Me.Controls.Add(Me.PnlHeader)
-        Me.Controls.Add(Me.TxtShip2)
-        Me.Controls.Add(Me.TxtAdvance)
         Me.Controls.Add(Me.LblError)
         Me.Controls.Add(Me.TxtPc)
         Me.Controls.Add(Me.Label26)
-        Me.Controls.Add(Me.CmbRtyp)
-        Me.Controls.Add(Me.Label4)
-        Me.Controls.Add(Me.DtpBdt)
-        Me.Controls.Add(Me.TxtName)
-        Me.Controls.Add(Me.Label6)
-        Me.Controls.Add(Me.LblDuration)
-        Me.Controls.Add(Me.TxtDuration)
-        Me.Controls.Add(Me.PnlDoc)
-        Me.Controls.Add(Me.CmdDclose)
-        Me.Controls.Add(Me.Dgv)
-        Me.Controls.Add(Me.LblAccod)
-        Me.Controls.Add(Me.TxtAccod)
-        Me.Controls.Add(Me.Label7)
-        Me.Controls.Add(Me.GrpCopy)
+        Me.Controls.Add(Me.PanelMain)
+        Me.Controls.Add(Me.PnlHeader)
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
+        Me.KeyPreview = True
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Name = "RentReturn"
         Me.Text = "RentReturn"
         CType(Me.KtFlex1, System.ComponentModel.ISupportInitialize).EndInit()
