@@ -315,6 +315,41 @@ Public Class JobWorkTests
     End Sub
 
     <Fact>
+    Public Sub A_rental_is_returned_with_its_charge()
+        Ui.Run(Sub()
+                   Dim m = T2.Admin()
+                   Van("JW2TENT3", 4)
+                   Dim t As New DataTable("Table")
+                   For Each c In {"CRD_SNO", "CRD_PMCOD", "CRD_PMID", "CRD_QTY", "CRD_BUN", "CRD_RATE", "CRD_TOT"}
+                       t.Columns.Add(c, GetType(String))
+                   Next
+                   t.Rows.Add(1, "JW2TENT3", Q("select pm_id from promas where pm_cod = 'JW2TENT3'").Rows(0)(0), 2, 1, 50, 100)
+                   Dim w As New IO.StringWriter
+                   t.WriteXml(w)
+                   Dim loc = CDbl(Q("select l_id from location where l_no = 'JW2VAN'").Rows(0)(0))
+                   Call New ClassRentalFn().AddRental(New ClassRental With {.CRH_NAME = "JW2 RETURNER", .CRH_MOB = "5550003", .CRH_DT = Now.AddDays(-1), .CRH_TYP = 1, .CRH_DURATION = 1, .CRH_TOT = 100}, w.ToString(),
+                                                      "HO", 0, "JW2R3", 0, loc, 0, New DBService.DBService())
+                   m.RentalReturnToolStripMenuItem.PerformClick()
+                   Dim f = m.MdiChildren.OfType(Of RentReturn)().Last()
+                   ' The rental is taken from the pending list.
+                   f.BtnPending.PerformClick()
+                   Assert.True(f.PnlPending.Visible)
+                   Assert.Contains(f.DgvPending.Rows.Cast(Of DataGridViewRow)(), Function(r) CStr(r.Cells("RH_NO").Value) = "JW2R3")
+                   f.BtnPclose.PerformClick()
+                   f.txtorderno.Focus()
+                   f.txtorderno.Text = "JW2R3"
+                   f.TxtAccod.Focus()
+                   Assert.Equal("JW2 RETURNER", f.TxtName.Text)
+                   Assert.Equal(100.0, Val(f.LblNet.Text))
+                   f.TxtAccod.Text = "CASH"
+                   f.BtnPrint.Focus()
+                   f.BtnPrint.PerformClick()
+                   Assert.Equal("1", Trim(CStr(Q("select rh_flg from rentsalhead where rh_no = 'JW2R3'").Rows(0)(0))))
+                   CloseAll()
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub A_rentals_document_list_is_kept()
         Ui.Run(Sub()
                    Dim m = T2.Admin()
