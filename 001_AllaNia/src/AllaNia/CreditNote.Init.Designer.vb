@@ -1377,13 +1377,13 @@ Partial Class CreditNote
         BtnUpdate.Font = New System.Drawing.Font("Calibri", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         BtnUpdate.ForeColor = System.Drawing.Color.White
         BtnUpdate.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        BtnUpdate.Location = New System.Drawing.Point(279, 51)
+        BtnUpdate.Location = New System.Drawing.Point(720, 70)
         BtnUpdate.Name = "BtnUpdate"
-        BtnUpdate.Size = New System.Drawing.Size(85, 56)
+        BtnUpdate.Size = New System.Drawing.Size(100, 23)
         BtnUpdate.TabIndex = 109
         BtnUpdate.TabStop = False
         BtnUpdate.Text = "F6 &Recall"
-        BtnUpdate.TextAlign = System.Drawing.ContentAlignment.BottomCenter
+        BtnUpdate.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         BtnUpdate.UseVisualStyleBackColor = False
         '
         'BtnPrint
