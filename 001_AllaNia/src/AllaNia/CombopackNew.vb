@@ -102,6 +102,11 @@ Public Class CombopackNew
         End If
     End Sub
 
+    ''' <summary>Typing into the blank last row gives the grid the next blank row.</summary>
+    Private Sub DgvItem_CellBeginEdit(ByVal sender As Object, ByVal e As DataGridViewCellCancelEventArgs) Handles DgvItem.CellBeginEdit
+        If e.RowIndex = ItemDt.Rows.Count - 1 Then ItemDt.Rows.Add()
+    End Sub
+
     ''' <summary>A typed item code (or barcode) becomes the product's code and name.</summary>
     Private Sub DgvItem_CellEndEdit(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles DgvItem.CellEndEdit
         If DgvItem.Columns(e.ColumnIndex).Name <> "CO_PMCOD" Then Exit Sub
@@ -115,7 +120,6 @@ Public Class CombopackNew
         End If
         DgvItem.Rows(e.RowIndex).Cells("CO_PMCOD").Value = Code
         DgvItem.Rows(e.RowIndex).Cells("PM_NM").Value = Prodata.CPM_NM
-        If e.RowIndex = ItemDt.Rows.Count - 1 Then ItemDt.Rows.Add()
     End Sub
 
     Private Sub BtnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSave.Click

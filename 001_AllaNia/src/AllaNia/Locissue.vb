@@ -166,6 +166,11 @@ Public Class Locissue
         End If
     End Sub
 
+    ''' <summary>Typing into the blank last row gives the grid the next blank row.</summary>
+    Private Sub DgvItems_CellBeginEdit(ByVal sender As Object, ByVal e As DataGridViewCellCancelEventArgs) Handles DgvItems.CellBeginEdit
+        If e.RowIndex = M_Dt.Rows.Count - 1 Then M_Dt.Rows.Add()
+    End Sub
+
     ''' <summary>A product code typed in the grid brings its name and id; F3 in the code column searches the products.</summary>
     Private Sub DgvItems_CellEndEdit(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles DgvItems.CellEndEdit
         If DgvItems.Columns(e.ColumnIndex).Name <> "Code" Then Exit Sub
@@ -174,7 +179,6 @@ Public Class Locissue
         If ProData.CPM_EXIST Then
             Row.Cells("Product").Value = ProData.CPM_NM
             Row.Cells("Pmid").Value = ProData.CPM_ID
-            If e.RowIndex = M_Dt.Rows.Count - 1 Then M_Dt.Rows.Add()
         Else
             Row.Cells("Product").Value = ""
             Row.Cells("Pmid").Value = 0

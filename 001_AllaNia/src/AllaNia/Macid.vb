@@ -28,8 +28,9 @@ Public Class Macid
         DgvMac.Columns("M_ID").Width = 350
     End Sub
 
-    Private Sub DgvMac_CellEndEdit(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles DgvMac.CellEndEdit
-        If e.RowIndex = MacDt.Rows.Count - 1 And Trim(RnullS(DgvMac.Rows(e.RowIndex).Cells("M_ID").Value)) <> "" Then MacDt.Rows.Add()
+    ''' <summary>Typing into the blank last row gives the grid the next blank row.</summary>
+    Private Sub DgvMac_CellBeginEdit(ByVal sender As Object, ByVal e As DataGridViewCellCancelEventArgs) Handles DgvMac.CellBeginEdit
+        If e.RowIndex = MacDt.Rows.Count - 1 Then MacDt.Rows.Add()
     End Sub
 
     Private Sub cmdExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdExit.Click

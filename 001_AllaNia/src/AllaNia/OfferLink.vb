@@ -89,6 +89,11 @@ Public Class OfferLink
         LoadGrid(Dt)
     End Sub
 
+    ''' <summary>Typing into the blank last row gives the grid the next blank row.</summary>
+    Private Sub DgvLink_CellBeginEdit(ByVal sender As Object, ByVal e As DataGridViewCellCancelEventArgs) Handles DgvLink.CellBeginEdit
+        If e.RowIndex = LinkDt.Rows.Count - 1 Then LinkDt.Rows.Add()
+    End Sub
+
     ''' <summary>A typed code gets the name of the product, brand, group or sub group it stands for.</summary>
     Private Sub DgvLink_CellEndEdit(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles DgvLink.CellEndEdit
         If DgvLink.Columns(e.ColumnIndex).Name <> "CODE" Then Exit Sub
@@ -114,7 +119,6 @@ Public Class OfferLink
         End If
         DgvLink.Rows(e.RowIndex).Cells("CODE").Value = Code
         DgvLink.Rows(e.RowIndex).Cells("NAME").Value = Nm
-        If Code <> "" And e.RowIndex = LinkDt.Rows.Count - 1 Then LinkDt.Rows.Add()
     End Sub
 
     Private Sub BtnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSave.Click

@@ -94,6 +94,11 @@ Public Class RTCont
         LoadGrid(Ds.Tables(0))
     End Sub
 
+    ''' <summary>Typing into the blank last row gives the grid the next blank row.</summary>
+    Private Sub DgvRate_CellBeginEdit(ByVal sender As Object, ByVal e As DataGridViewCellCancelEventArgs) Handles DgvRate.CellBeginEdit
+        If e.RowIndex = RateDt.Rows.Count - 1 Then RateDt.Rows.Add()
+    End Sub
+
     ''' <summary>A typed item code (or barcode) becomes the product's code, name and sale rate.</summary>
     Private Sub DgvRate_CellEndEdit(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles DgvRate.CellEndEdit
         If DgvRate.Columns(e.ColumnIndex).Name <> "RT_PC" Then Exit Sub
@@ -108,7 +113,6 @@ Public Class RTCont
         DgvRate.Rows(e.RowIndex).Cells("RT_PC").Value = Code
         DgvRate.Rows(e.RowIndex).Cells("RT_PN").Value = Prodata.CPM_NM
         DgvRate.Rows(e.RowIndex).Cells("RT_SRT").Value = Prodata.CPM_SRT
-        If e.RowIndex = RateDt.Rows.Count - 1 Then RateDt.Rows.Add()
     End Sub
 
     Private Sub BtnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSave.Click
