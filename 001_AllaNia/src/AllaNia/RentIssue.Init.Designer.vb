@@ -412,6 +412,7 @@ Partial Class RentIssue
         Me.BtnHeaderClose.ImageAlign = System.Drawing.ContentAlignment.BottomRight
         Me.BtnHeaderClose.Location = New System.Drawing.Point(984, 5)
         Me.BtnHeaderClose.Name = "BtnHeaderClose"
+        Me.BtnHeaderClose.CausesValidation = False
         Me.BtnHeaderClose.Size = New System.Drawing.Size(23, 14)
         Me.BtnHeaderClose.TabIndex = 33
         Me.BtnHeaderClose.TabStop = False
@@ -681,6 +682,7 @@ Partial Class RentIssue
         Me.BtnCopy.ImageAlign = System.Drawing.ContentAlignment.BottomRight
         Me.BtnCopy.Location = New System.Drawing.Point(136, 521)
         Me.BtnCopy.Name = "BtnCopy"
+        Me.BtnCopy.CausesValidation = False
         Me.BtnCopy.Size = New System.Drawing.Size(121, 47)
         Me.BtnCopy.TabIndex = 340
         Me.BtnCopy.TabStop = False
@@ -727,6 +729,7 @@ Partial Class RentIssue
         Me.btnexit.ImageAlign = System.Drawing.ContentAlignment.BottomRight
         Me.btnexit.Location = New System.Drawing.Point(261, 521)
         Me.btnexit.Name = "btnexit"
+        Me.btnexit.CausesValidation = False
         Me.btnexit.Size = New System.Drawing.Size(121, 47)
         Me.btnexit.TabIndex = 54
         Me.btnexit.TabStop = False
@@ -899,6 +902,10 @@ Partial Class RentIssue
         '
         Me.btndocument.Location = New System.Drawing.Point(191, 472)
         Me.btndocument.Name = "btndocument"
+        Me.btndocument.ForeColor = System.Drawing.Color.White
+        Me.btndocument.Font = New System.Drawing.Font("Segoe UI Semibold", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.btndocument.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.btndocument.BackColor = System.Drawing.Color.FromArgb(CType(CType(72, Byte), Integer), CType(CType(103, Byte), Integer), CType(CType(170, Byte), Integer))
         Me.btndocument.Size = New System.Drawing.Size(87, 39)
         Me.btndocument.Text = "Documents"
         '
@@ -949,6 +956,10 @@ Partial Class RentIssue
         '
         Me.BtnReturn.Location = New System.Drawing.Point(281, 472)
         Me.BtnReturn.Name = "BtnReturn"
+        Me.BtnReturn.ForeColor = System.Drawing.Color.White
+        Me.BtnReturn.Font = New System.Drawing.Font("Segoe UI Semibold", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.BtnReturn.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.BtnReturn.BackColor = System.Drawing.Color.FromArgb(CType(CType(72, Byte), Integer), CType(CType(103, Byte), Integer), CType(CType(170, Byte), Integer))
         Me.BtnReturn.Size = New System.Drawing.Size(87, 39)
         Me.BtnReturn.Text = "Return"
         '

@@ -565,6 +565,10 @@ Partial Class RentReturn
         '
         Me.BtnPending.Location = New System.Drawing.Point(101, 472)
         Me.BtnPending.Name = "BtnPending"
+        Me.BtnPending.ForeColor = System.Drawing.Color.White
+        Me.BtnPending.Font = New System.Drawing.Font("Segoe UI Semibold", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.BtnPending.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.BtnPending.BackColor = System.Drawing.Color.FromArgb(CType(CType(72, Byte), Integer), CType(CType(103, Byte), Integer), CType(CType(170, Byte), Integer))
         Me.BtnPending.CausesValidation = False
         Me.BtnPending.Size = New System.Drawing.Size(87, 39)
         Me.BtnPending.Text = "Pending"
