@@ -400,9 +400,7 @@ Public Class MasterTests
                                                  picked = Trim(CStr(s.DgvSearch.GetRowCellValue(0, "PR_COD")))
                                                  ' Enter on the list, as the message loop hands the key to the focused grid.
                                                  s.DgvSearch.Focus()
-                                                 Dim grid = s.GridControl1.Controls.OfType(Of DataGridView)().First()
-                                                 Dim key = Message.Create(grid.Handle, &H100, New IntPtr(Keys.Enter), IntPtr.Zero)
-                                                 If Not grid.PreProcessMessage(key) Then grid.WindowTarget.OnMessage(key)
+                                                 Key(s.GridControl1.Controls.OfType(Of DataGridView)().First(), Keys.Enter)
                                              End Sub
                        pick.Start()
                        f.BtnSrch.PerformClick()

@@ -20,13 +20,6 @@ Public Class ProductTests
         Application.DoEvents()
     End Sub
 
-    ''' <summary>A key pressed in c as the message loop hands it on: dialog keys (Tab) first.</summary>
-    Private Shared Sub Key(c As Control, k As Keys)
-        Dim m = Message.Create(c.Handle, &H100, New IntPtr(k), IntPtr.Zero)
-        If Not c.PreProcessMessage(m) Then c.WindowTarget.OnMessage(m)
-        Application.DoEvents()
-    End Sub
-
     <Fact>
     Public Sub A_company_is_saved_and_kept_while_a_product_names_it()
         Ui.Run(Sub()

@@ -72,6 +72,14 @@ Public Module Screens
         Application.DoEvents()
     End Sub
 
+    ''' <summary>Presses key k in control c as the message loop hands a key to the focused control:
+    ''' first its pre-processing (dialog keys), then its window procedure.</summary>
+    Public Sub Key(c As Control, k As Keys)
+        Dim m = Message.Create(c.Handle, &H100, New IntPtr(k), IntPtr.Zero)
+        If Not c.PreProcessMessage(m) Then c.WindowTarget.OnMessage(m)
+        Application.DoEvents()
+    End Sub
+
     ''' <summary>Closes every screen the test opened, so the next test starts from the login.</summary>
     Public Sub CloseAll()
         For Each f In Application.OpenForms.OfType(Of Form)().Where(Function(x) x.GetType().Namespace = "allaNia" AndAlso TypeOf x IsNot allaNia.Mainform).ToList()

@@ -126,7 +126,7 @@ Public Class UserTests
                        Dim one = f.DgvMac.Rows.Cast(Of DataGridViewRow)().First(Function(r) Trim(RnullS(r.Cells("M_ID").Value)) = "T26-PC-ONE")
                        f.DgvMac.CurrentCell = one.Cells("M_ID")
                        one.Selected = True
-                       GetType(DataGridView).GetMethod("ProcessDeleteKey", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.DgvMac, New Object() {Keys.Delete})
+                       Key(f.DgvMac, Keys.Delete)
                        f.CmdSave.PerformClick()
                        Dim left = Rows("select m_id from mactbl where m_id like 'T26-PC-%'")
                        Assert.Equal(1, left.Count)
