@@ -145,6 +145,11 @@ Namespace DevExpress.XtraGrid
             End If
         End Sub
 
+        Protected Overrides Sub OnLeave(e As EventArgs)
+            MyBase.OnLeave(e)
+            MainColumnView?.CommitNewRow()
+        End Sub
+
         Protected Overrides Sub OnGotFocus(e As EventArgs)
             MyBase.OnGotFocus(e)
             If m_Grid.CanFocus Then m_Grid.Focus()
@@ -237,6 +242,9 @@ Namespace DevExpress.XtraGrid
         End Sub
 
         Protected Overrides Sub OnCellValidating(e As DataGridViewCellValidatingEventArgs)
+            ' The grid takes the focus from its editor before the editor is removed: Mono would hand it to the
+            ' form's next control (validating that one) on the way back to the grid.
+            If EditingControl IsNot Nothing AndAlso GetContainerControl()?.ActiveControl Is EditingControl Then Focus()
             MyBase.OnCellValidating(e)
             If View IsNot Nothing AndAlso Not e.Cancel Then View.ValidateEdit(e)
         End Sub
@@ -266,6 +274,7 @@ Namespace DevExpress.XtraGrid
                 e.Handled = True
                 Exit Sub
             End If
+            If e.KeyCode = Keys.Down Then View?.CommitNewRow()
             m_Owner.GridKeyDown(e)
             If Not e.Handled Then MyBase.OnKeyDown(e)
         End Sub
@@ -275,9 +284,11 @@ Namespace DevExpress.XtraGrid
         Private Sub EnterKey(keyData As Keys)
             If IsCurrentCellInEditMode Then
                 If Not EndEdit() OrElse IsCurrentCellInEditMode Then Exit Sub
+                View?.CommitNewRow()
                 m_Owner.GridKeyDown(New KeyEventArgs(keyData))
                 Exit Sub
             End If
+            View?.CommitNewRow()
             Dim e As New KeyEventArgs(keyData)
             m_Owner.GridKeyDown(e)
             If Not e.Handled AndAlso CurrentCell IsNot Nothing AndAlso Not CurrentCell.ReadOnly Then BeginEdit(True)

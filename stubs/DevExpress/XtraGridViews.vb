@@ -2,7 +2,7 @@
 ' which can't be had here. A view works on a DataView of the grid's DataSource; a row handle is the index
 ' of a row in that DataView (grouping sorts by the group columns, the group summaries go in the footer). The
 ' grid shows the rows in virtual mode; the new-item row is a detached row added to the table once it is
-' given a value and left.
+' given a value and left, or Enter or Down is pressed in it, or the focus leaves the grid.
 Imports System.ComponentModel
 Imports DevExpress.Utils
 Imports DevExpress.Data
@@ -355,6 +355,15 @@ Namespace DevExpress.XtraGrid.Views.Base
             m_NewRow = Nothing
             m_NewRowDirty = False
             GridControl.BeginInvokeIfCreated(Sub() r.Table.Rows.Add(r))
+        End Sub
+
+        ''' <summary>Enter or Down in the new-item row, or the focus leaving the grid: a row that was given values there
+        ''' joins the data now, the current cell staying on it.</summary>
+        Friend Sub CommitNewRow()
+            If CurrentHandle() <> GridControl.NewItemRowHandle OrElse m_NewRow Is Nothing OrElse Not m_NewRowDirty Then Exit Sub
+            m_NewRowDirty = False
+            Table.Rows.Add(m_NewRow)
+            m_NewRow = Nothing
         End Sub
 
         ''' <summary>The field a check-box column ticks rows in, or "" when rows aren't ticked.</summary>

@@ -1,7 +1,33 @@
 Imports System.ComponentModel
 Imports allaNia
 
-''' <summary>Branch-wise vouchers (Transactions > Branchwise …): grid rows entered into the
+''' <summary>Typing into a grid as a user does: the cell is made current (a click), its editor opened,
+''' the text typed into it, and a key pressed through the path a keystroke takes (PreProcessMessage,
+''' then the grid's own key handling).</summary>
+Friend Module GridTyping
+    ''' <summary>The grid inside a DevExpress GridControl.</summary>
+    Function Inner(grid As DevExpress.XtraGrid.GridControl) As DataGridView
+        Return grid.Controls.OfType(Of DataGridView)().Single()
+    End Function
+
+    ''' <summary>Types text into the cell of field (a DevExpress column's FieldName, or a column's name) in
+    ''' row, and presses Enter.</summary>
+    Sub Type(g As DataGridView, row As Integer, field As String, text As String)
+        Dim col = g.Columns.Cast(Of DataGridViewColumn)().First(Function(c) If(TryCast(c.Tag, DevExpress.XtraGrid.Columns.GridColumn)?.FieldName, c.Name) = field)
+        g.Focus()
+        g.CurrentCell = g.Rows(row).Cells(col.Index)
+        g.BeginEdit(True)
+        g.EditingControl.Text = text
+        Press(g.EditingControl, Keys.Enter)
+    End Sub
+
+    Sub Press(c As Control, key As Keys)
+        Dim m = Message.Create(c.Handle, &H100, New IntPtr(key), IntPtr.Zero)
+        c.PreProcessMessage(m)
+    End Sub
+End Module
+
+''' <summary>Branch-wise vouchers (Transactions > Branchwise …): grid lines typed or entered into the
 ''' screen's table, saved with CmdSave, read back from the ledger and by reloading the number.</summary>
 Public Class BranchVoucherTests
     Private Shared Function AcId(code As String) As Double
@@ -56,26 +82,64 @@ Public Class BranchVoucherTests
         t.Rows.Add(r)
     End Sub
 
+    ''' <summary>Types one line into a branch-wise screen's grid: account, branch and amount, each with Enter.</summary>
+    Private Shared Sub TypeLine(grid As DevExpress.XtraGrid.GridControl, code As String, amountField As String, amount As String)
+        Dim g = Inner(grid)
+        Dim r = g.RowCount - 1
+        Type(g, r, "AcCode", code)
+        Type(g, r, "Branch", "HO")
+        Type(g, r, amountField, amount)
+    End Sub
+
     <Fact>
-    Public Sub A_branchwise_payment_credits_the_bank_and_debits_each_line()
+    Public Sub A_branchwise_payment_typed_into_the_grid_credits_the_bank_and_debits_each_line()
         Ui.Run(Sub()
                    Dim m = Admin()
                    Dim f = OpenFrom(Of BRPayvouXgrid)(m.BranchwisePaymentvoucher)
-                   f.TxtCode.Text = "BANK1"
-                   Call_(f, "TxtCode_Validating", f.TxtCode, New CancelEventArgs())
-                   Call_(f, "Txtvou_GotFocus", f.Txtvou, EventArgs.Empty)
+                   f.Txtvou.Focus()
                    Dim vn = Val(f.Txtvou.Text)
-                   f.TxtBc.Text = "HO"
-                   Line(CType(Field(f, "SpDt"), DataTable), 1, "S001", "T2P1", "DrAmount", 145.0)
+                   f.TxtCode.Focus()
+                   f.TxtCode.Text = "BANK1"
+                   TypeLine(f.GridControl2, "S001", "DrAmount", "145")
+                   TypeLine(f.GridControl2, "C001", "DrAmount", "55")
                    f.CmdSave.PerformClick()
                    Dim led = Q("select le_cod, le_tc, le_amt from ledger where le_vtyp='M3' and le_vn=" & vn & " order by le_sn")
-                   Assert.Equal(2, led.Rows.Count)
+                   Assert.Equal(3, led.Rows.Count)
                    Assert.Equal("BANK1", led.Rows(0)("le_cod").ToString())
                    Assert.Equal("2", led.Rows(0)("le_tc").ToString().Trim())
-                   Assert.Equal(145.0, CDbl(led.Rows(0)("le_amt")))
+                   Assert.Equal(200.0, CDbl(led.Rows(0)("le_amt")))
                    Assert.Equal("S001", led.Rows(1)("le_cod").ToString())
                    Assert.Equal("1", led.Rows(1)("le_tc").ToString().Trim())
                    Assert.Equal(145.0, CDbl(led.Rows(1)("le_amt")))
+                   Assert.Equal("C001", led.Rows(2)("le_cod").ToString())
+                   Assert.Equal(55.0, CDbl(led.Rows(2)("le_amt")))
+                   f.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub A_branchwise_PDC_received_typed_into_the_grid_debits_the_PDC_account_with_the_lines()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Account("T2BI", "T2 BR PDC IN", "CUA")
+                   Dim f = OpenFrom(Of BRPDCINXgrid)(m.BranchwisePDCInToolStripMenuItem)
+                   f.Txtvou.Focus()
+                   Dim vn = Val(f.Txtvou.Text)
+                   f.TxtCode.Focus()
+                   f.TxtCode.Text = "T2BI"
+                   TypeLine(f.GridControl2, "C001", "CrAmount", "300")
+                   TypeLine(f.GridControl2, "S001", "CrAmount", "120")
+                   f.CmdSave.PerformClick()
+                   Dim led = Q("select le_cod, le_tc, le_amt from ledger where le_vtyp='65' and le_vn=" & vn & " order by le_sn")
+                   Assert.Equal(3, led.Rows.Count)
+                   Assert.Equal("T2BI", led.Rows(0)("le_cod").ToString())
+                   Assert.Equal("1", led.Rows(0)("le_tc").ToString().Trim())
+                   Assert.Equal(420.0, CDbl(led.Rows(0)("le_amt")))
+                   Assert.Equal("C001", led.Rows(1)("le_cod").ToString())
+                   Assert.Equal("2", led.Rows(1)("le_tc").ToString().Trim())
+                   Assert.Equal(300.0, CDbl(led.Rows(1)("le_amt")))
+                   Assert.Equal("S001", led.Rows(2)("le_cod").ToString())
+                   Assert.Equal(120.0, CDbl(led.Rows(2)("le_amt")))
                    f.Close()
                End Sub)
     End Sub

@@ -53,23 +53,31 @@ Public Class VoucherJobTests
     End Sub
 
     <Fact>
-    Public Sub A_contra_debits_the_bank_and_credits_cash_and_the_ledger_opens_it_in_Contravou()
+    Public Sub A_contra_typed_into_the_grid_debits_the_bank_and_credits_each_line_and_the_ledger_opens_it_in_Contravou()
         Ui.Run(Sub()
                    Dim m = Admin()
                    Account("V2CB", "V2 CONTRA BANK", "BA")
+                   Account("V2CC", "V2 CONTRA CASH", "CA")
                    Dim f = OpenFrom(Of ContraXgrid)(m.Contravoucher)
-                   f.TxtCode.Text = "V2CB"
-                   Call_(f, "TxtCode_Validating", f.TxtCode, New CancelEventArgs())
-                   Call_(f, "Txtvou_GotFocus", f.Txtvou, EventArgs.Empty)
+                   f.Txtvou.Focus()
                    Dim vn = Val(f.Txtvou.Text)
-                   Dim sp = CType(Field(f, "SpDt"), DataTable)
-                   Dim r = sp.NewRow() : r("Sn") = 1 : r("AcCode") = "CASH" : r("Branch") = "HO" : r("RefNo") = "V2C1" : r("CrAmount") = 220 : sp.Rows.Add(r)
+                   f.TxtCode.Focus()
+                   f.TxtCode.Text = "V2CB"
+                   ' Each line as typed: the account (Enter looks it up and keeps the line), its branch, its amount.
+                   Dim g = Inner(f.GridControl2)
+                   For Each l In {New With {.Code = "CASH", .Amt = "220"}, New With {.Code = "V2CC", .Amt = "30"}}
+                       Dim r = g.RowCount - 1
+                       Type(g, r, "AcCode", l.Code)
+                       Type(g, r, "Branch", "HO")
+                       Type(g, r, "CrAmount", l.Amt)
+                   Next
                    f.CmdSave.PerformClick()
                    f.Close()
                    Dim t = Lines("60", vn)
-                   Assert.Equal(2, t.Rows.Count)
-                   Posted(t, 0, "V2CB", "1", 220)
+                   Assert.Equal(3, t.Rows.Count)
+                   Posted(t, 0, "V2CB", "1", 250)
                    Posted(t, 1, "CASH", "2", 220)
+                   Posted(t, 2, "V2CC", "2", 30)
                    DrillDown(m, "V2CB", "60")
                    Ui.Until(Function() Ui.Open(Of Contravou)() IsNot Nothing AndAlso Ui.Open(Of Contravou)().Visible)
                    Dim c = Ui.Open(Of Contravou)()
