@@ -135,7 +135,7 @@ Public Class VoucherJobTests
     End Sub
 
     <Fact>
-    Public Sub A_purchase_voucher_credits_the_supplier_and_debits_purchases()
+    Public Sub A_purchase_voucher_credits_the_supplier_with_its_bill_and_debits_purchases()
         Ui.Run(Sub()
                    Dim m = Admin()
                    Account("V2PU", "V2 PURCHASES", "PU")
@@ -144,6 +144,7 @@ Public Class VoucherJobTests
                    Dim vn = Val(f.Txtvou.Text)
                    f.TxtCode.Text = "S001"
                    Assert.False(Validate(f, "TxtCode_Validating", f.TxtCode))
+                   f.TxtRem.Text = "PB-17"
                    Cell(f.KtFlex1, 1, 1, "V2PU")
                    Cell(f.KtFlex1, 1, 5, "640")
                    f.CmdSave.PerformClick()
@@ -151,6 +152,12 @@ Public Class VoucherJobTests
                    Assert.Equal(2, t.Rows.Count)
                    Posted(t, 0, "S001", "2", 640)
                    Posted(t, 1, "V2PU", "1", 640)
+                   Assert.Equal("PB-17", Q("select le_rn from ledger where le_vtyp='04' and le_sn=0 and le_vn=" & vn).Rows(0)(0).ToString())
+                   ' Reopened by its number (typed, then the box left), it shows its bill number again.
+                   f.Txtvou.Focus()
+                   f.Txtvou.Text = vn.ToString()
+                   f.TxtCode.Focus()
+                   Assert.Equal("PB-17", f.TxtRem.Text)
                    f.Close()
                End Sub)
     End Sub

@@ -349,8 +349,9 @@ Public Class Purchasevoucher
             RctData.Brid = Val(TxtBc.Tag)
             RctData.Nar = Trim(TxtNar.Text)
             RctData.Ledt = Format(dtpdt.Value, "yyyy-MM-dd")
-            ' The header's reference and opposite account are taken from the first grid line only.
-            RctData.Lern = Trim(RnullS(KtFlex1.TextMatrix(1, 3)))
+            ' The header line is the supplier's bill: its reference is the bill number (read back from Lern
+            ' on reopening). The opposite account is taken from the first grid line only.
+            RctData.Lern = Trim(TxtRem.Text)
             RctData.Leopc = Trim(RnullS(KtFlex1.TextMatrix(1, 1)))
             RctData.Opcid = rnull(KtFlex1.TextMatrix(1, 13))
             ' A non-numeric voucher number becomes 0 through Val.
