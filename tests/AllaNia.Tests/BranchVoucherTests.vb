@@ -15,7 +15,10 @@ Friend Module GridTyping
     Sub Type(g As DataGridView, row As Integer, field As String, text As String)
         Dim col = g.Columns.Cast(Of DataGridViewColumn)().First(Function(c) If(TryCast(c.Tag, DevExpress.XtraGrid.Columns.GridColumn)?.FieldName, c.Name) = field)
         g.Focus()
-        g.CurrentCell = g.Rows(row).Cells(col.Index)
+        ' A second click when the grid moved the first one elsewhere (Mono's grid does on entering a bound grid's new row).
+        For i = 1 To 2
+            If g.CurrentCell Is Nothing OrElse g.CurrentCell.RowIndex <> row OrElse g.CurrentCell.ColumnIndex <> col.Index Then g.CurrentCell = g.Rows(row).Cells(col.Index)
+        Next
         g.BeginEdit(True)
         g.EditingControl.Text = text
         Press(g.EditingControl, Keys.Enter)

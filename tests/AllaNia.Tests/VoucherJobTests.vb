@@ -297,56 +297,56 @@ Public Class VoucherJobTests
                End Sub)
     End Sub
 
-    ''' <summary>A note's grid line, as typed into the screen's table.</summary>
-    Private Shared Sub NoteLine(g As DataGridView, code As String, amount As Double)
-        Dim t = CType(g.DataSource, DataTable)
-        Dim r = t.NewRow()
-        r("le_cod") = code
-        r("le_amt") = amount
-        t.Rows.Add(r)
-        g.DataSource = Nothing
-        g.DataSource = t
-        Application.DoEvents()
+    ''' <summary>A note's grid lines, each typed as a user types it: the account, Enter, the amount, Enter.</summary>
+    Private Shared Sub NoteLines(g As DataGridView, ParamArray lines() As Object)
+        For i = 0 To lines.Length - 1 Step 2
+            Type(g, i \ 2, "le_cod", CStr(lines(i)))
+            Type(g, i \ 2, "le_amt", CStr(lines(i + 1)))
+        Next
     End Sub
 
     <Fact>
-    Public Sub A_credit_note_credits_the_customer()
+    Public Sub A_credit_note_typed_into_its_grid_credits_the_customer()
         Ui.Run(Sub()
                    Dim m = Admin()
                    Account("V2SA", "V2 SALES", "SA")
+                   Account("V2SB", "V2 SALES 2", "SA")
                    Dim f = OpenFrom(Of CRNote)(m.Crnote)
                    Call_(f, "TxtVou_GotFocus", f.TxtVou, EventArgs.Empty)
                    Dim vn = Val(f.TxtVou.Text)
                    Call_(f, "TxtVou_Validating", f.TxtVou, New CancelEventArgs())
                    f.txtcode.Text = "C001"
                    f.txtBc.Text = "HO"
-                   NoteLine(f.DgvVehicle, "V2SA", 75)
+                   NoteLines(f.DgvVehicle, "V2SA", 75, "V2SB", 25)
                    f.CmdSave.PerformClick()
                    Dim t = Lines("OC", vn)
-                   Assert.Equal(2, t.Rows.Count)
-                   Posted(t, 0, "C001", "2", 75)
+                   Assert.Equal(3, t.Rows.Count)
+                   Posted(t, 0, "C001", "2", 100)
                    Posted(t, 1, "V2SA", "1", 75)
+                   Posted(t, 2, "V2SB", "1", 25)
                    f.Close()
                End Sub)
     End Sub
 
     <Fact>
-    Public Sub A_debit_note_debits_the_supplier()
+    Public Sub A_debit_note_typed_into_its_grid_debits_the_supplier()
         Ui.Run(Sub()
                    Dim m = Admin()
                    Account("V2PU", "V2 PURCHASES", "PU")
+                   Account("V2PV", "V2 PURCHASES 2", "PU")
                    Dim f = OpenFrom(Of DRNote)(m.DrNote)
                    Call_(f, "TxtVou_GotFocus", f.TxtVou, EventArgs.Empty)
                    Dim vn = Val(f.TxtVou.Text)
                    Call_(f, "TxtVou_Validating", f.TxtVou, New CancelEventArgs())
                    f.txtcode.Text = "S001"
                    f.txtBc.Text = "HO"
-                   NoteLine(f.DgvVehicle, "V2PU", 65)
+                   NoteLines(f.DgvVehicle, "V2PU", 65, "V2PV", 15)
                    f.CmdSave.PerformClick()
                    Dim t = Lines("OD", vn)
-                   Assert.Equal(2, t.Rows.Count)
-                   Posted(t, 0, "S001", "1", 65)
+                   Assert.Equal(3, t.Rows.Count)
+                   Posted(t, 0, "S001", "1", 80)
                    Posted(t, 1, "V2PU", "2", 65)
+                   Posted(t, 2, "V2PV", "2", 15)
                    f.Close()
                End Sub)
     End Sub

@@ -360,13 +360,14 @@ Public Class CRNote
 
                 ' Rows without an account code are left out of the total, even if an amount was
                 ' typed.
+                ' Serial numbers are renumbered from 1 in display order on every recalculation; only
+                ' lines with a code get one (under Mono, writing a cell of the new row, or of the blank
+                ' rows its grid adds on entering that row, throws).
                 If Len(Trim(RnullS(Row.Cells("le_cod").Value))) <> 0 Then
                     amt = rnull(Row.Cells("le_amt").Value)
                     tot_amt = tot_amt + amt
+                    Row.Cells("le_sn").Value = rowindex
                 End If
-                ' Serial numbers are renumbered from 1 in display order on every recalculation; the
-                ' grid's empty new row has none (under Mono, writing its cell throws).
-                If Not Row.IsNewRow Then Row.Cells("le_sn").Value = rowindex
 
             Next
 
@@ -721,6 +722,9 @@ Nextrec:
 
     Private Sub DgvVehicle_CellValidating(sender As Object, e As System.Windows.Forms.DataGridViewCellValidatingEventArgs) Handles DgvVehicle.CellValidating
         Try
+            ' The grid takes the focus from its editor before the editor is removed: Mono would hand it
+            ' to the voucher number on the way back, whose Validating reloads the note under the edit.
+            If ActiveControl Is DgvVehicle.EditingControl AndAlso ActiveControl IsNot Nothing Then DgvVehicle.Focus()
             Dim Acode As String
             Dim arr As Object
             LblError.Text = ""

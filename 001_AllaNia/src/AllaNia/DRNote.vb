@@ -365,12 +365,13 @@ Public Class DRNote
             Dim mnetsum As Double = 0
             For Each objrow As DataGridViewRow In DgvVehicle.Rows
                 i = i + 1
+                ' Only lines with a code are numbered: under Mono, the blank rows its grid adds on entering
+                ' the new row (and the new row itself) throw when written.
                 If Len(Trim(RnullS(objrow.Cells("le_cod").Value))) <> 0 Then
                     mrate = rnull(objrow.Cells("le_amt").Value)
                     mnetsum = mnetsum + (mrate)
+                    objrow.Cells("le_sn").Value = i
                 End If
-
-                If Not objrow.IsNewRow Then objrow.Cells("le_sn").Value = i
 
             Next
             LblTotal.Text = TransformN(mnetsum, 12, m_IDecpos, True)
@@ -716,6 +717,9 @@ NxRec:
     End Sub
     Private Sub DgvVehicle_CellValidating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellValidatingEventArgs) Handles DgvVehicle.CellValidating
         Try
+            ' The grid takes the focus from its editor before the editor is removed: Mono would hand it
+            ' to the voucher number on the way back, whose Validating reloads the note under the edit.
+            If ActiveControl Is DgvVehicle.EditingControl AndAlso ActiveControl IsNot Nothing Then DgvVehicle.Focus()
             LblError.Text = ""
             ' An empty profit centre is allowed. An unknown one opens the search, with LblError
             ' carrying the typed text in and the pick out. The cell stays cancelled, and the Enter
