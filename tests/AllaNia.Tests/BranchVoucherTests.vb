@@ -25,9 +25,18 @@ Friend Module GridTyping
     End Sub
 
     Sub Press(c As Control, key As Keys)
-        Dim m = Message.Create(c.Handle, &H100, New IntPtr(key), IntPtr.Zero)
-        c.PreProcessMessage(m)
+        Keyboard.Press(c, key)
     End Sub
+
+    ''' <summary>A key down as the message loop delivers it: PreProcessMessage, then, when that leaves it,
+    ''' the control's own window procedure (which Mono's ReflectMessage calls).</summary>
+    Private Class Keyboard
+        Inherits Control
+        Shared Sub Press(c As Control, key As Keys)
+            Dim m = Message.Create(c.Handle, &H100, New IntPtr(key), IntPtr.Zero)
+            If Not c.PreProcessMessage(m) Then ReflectMessage(c.Handle, m)
+        End Sub
+    End Class
 End Module
 
 ''' <summary>Branch-wise vouchers (Transactions > Branchwise …): grid lines typed or entered into the

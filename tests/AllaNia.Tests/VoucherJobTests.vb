@@ -350,6 +350,42 @@ Public Class VoucherJobTests
                    f.Close()
                End Sub)
     End Sub
+    <Fact>
+    Public Sub A_stock_adjustment_takes_the_chosen_batchs_rate_into_the_report()
+        Ui.Run(Sub() Admin())
+        Assert.True(New DBService.DBService With {.Url = m_URL}.fbUPDAquery(m_Constring, "delete from stomas where st_cod = 'P941'; delete from promas where pm_cod = 'P941'; " &
+            "insert into promas (pm_cod, pm_nm, pm_cc, pm_un) values ('P941', 'ADJ SOAP', 'GEN', 1); " &
+            "insert into stomas (st_cod, st_pmid, st_brcod, st_bn, st_qty, st_prt, st_srt, st_nrt) select 'P941', pm_id, 'HO', 'B1', 10, 11, 15, 12.5 from promas where pm_cod = 'P941'", "", ""))
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Dim f = OpenFrom(Of StkAdj)(m.StockAdjustmentToolStripMenuItem)
+                   f.TxtPc.Focus()
+                   f.TxtPc.Text = "P941"
+                   f.TxtAqty.Focus()
+                   f.TxtAqty.Text = "2"
+                   f.BtnIadd.PerformClick()
+                   ' The batch list shows; Enter on its batch adds the line.
+                   f.Liststock.Items(0).Selected = True
+                   f.Liststock.Items(0).Focused = True
+                   Press(f.Liststock, Keys.Enter)
+                   Assert.Equal(1, f.DgvVehicle.Rows.Cast(Of DataGridViewRow)().Count(Function(x) Convert.ToString(x.Cells("ad_spcod").Value) = "P941"))
+                   f.CmdUpdate.PerformClick()
+                   For Each v In Application.OpenForms.OfType(Of Rpt_Viewer)().ToList()
+                       v.Close()
+                   Next
+                   f.Close()
+                   Dim l = OpenFrom(Of StkAdjListNew)(m.StockAdjustmentReportToolStripMenuItem)
+                   l.DtpFr.Value = m_Date.AddDays(-1)
+                   l.DtPto.Value = m_Date
+                   l.txtBc.Text = "HO"
+                   l.BtnOk.PerformClick()
+                   Dim t = CType(l.DgvAdj.DataSource, DataTable)
+                   Dim r = t.Rows.Cast(Of DataRow)().Single(Function(x) Convert.ToString(x("ad_cod")) = "P941")
+                   Assert.Equal(12.5, CDbl(r("ad_rate")))
+                   Assert.Equal(25.0, CDbl(r("ad_value")))
+                   l.Close()
+               End Sub)
+    End Sub
 End Class
 
 ''' <summary>Post-dated cheques issued (Transactions > PDC Out, the PDC Out Register, PDC

@@ -705,6 +705,9 @@ Public Class StkAdj
             ' Sub-item 9 follows the Columns order (Batch, Exp.Dt, Bill No., ... Id), so it reads
             ' the hidden Id column, not the ninth column on screen.
             Stid = rnull(Liststock.Items(Liststock.FocusedItem.Index).SubItems(9).Text)
+            ' The batch's net rate (sub-item 8, its cost, as Assembly takes a batch's) is the line's rate:
+            ' AddtoGrid reads it from TxtAqty.Tag.
+            TxtAqty.Tag = rnull(Liststock.Items(Liststock.FocusedItem.Index).SubItems(8).Text)
             Dflg = "K"
             FraStock.Visible = False
 
