@@ -473,7 +473,9 @@ Public Class PurchaseJobTests
                    Dim m = Admin()
                    Dim Srv As New DBService.DBService With {.Url = m_URL}
                    For Each s In {"delete from stomas where st_cod = 'PS2P6'", "insert into promas (pm_cod, pm_nm, pm_un) select 'PS2P6', 'PS2 COMB', 1 where not exists (select 1 from promas where pm_cod = 'PS2P6')",
-                                  "insert into stomas (st_cod, st_pmid, st_brcod, st_qty, st_rn) select 'PS2P6', pm_id, 'HO', q, r from promas, (values (8.0, 'PS2-A'), (-3.0, 'PS2-B')) v(q, r) where pm_cod = 'PS2P6'"}
+                                  "insert into stomas (st_cod, st_pmid, st_brcod, st_qty, st_rn) select 'PS2P6', pm_id, 'HO', q, r from promas, (values (8.0, 'PS2-A'), (-3.0, 'PS2-B')) v(q, r) where pm_cod = 'PS2P6'",
+                                  "delete from stomas where st_cod = 'PS2P7'", "insert into promas (pm_cod, pm_nm, pm_un) select 'PS2P7', 'PS2 BRUSH', 1 where not exists (select 1 from promas where pm_cod = 'PS2P7')",
+                                  "insert into stomas (st_cod, st_pmid, st_brcod, st_qty, st_rn) select 'PS2P7', pm_id, 'HO', -2, 'PS2-C' from promas where pm_cod = 'PS2P7'"}
                        Assert.True(Srv.fbUPDAquery(m_Constring, s, "", ""), s)
                    Next
                    Dim f = OpenFrom(Of Minus)(m.MinusAdjustmentToolStripMenuItem)
@@ -483,12 +485,15 @@ Public Class PurchaseJobTests
                    Assert.Equal(-3.0, CDbl(row.Cells("Qty").Value))
                    Assert.Equal(5.0, CDbl(row.Cells("Stock").Value))
                    row.Cells("Sel").Value = True
+                   ' A minus batch with no stock to take from is not adjusted, nor counted.
+                   f.DgvMinus.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells("Code").Value) = "PS2P7").Cells("Sel").Value = True
                    Ui.AnswerYes = True
                    Try
                        f.BtnAdjust.PerformClick()
                    Finally
                        Ui.AnswerYes = False
                    End Try
+                   Assert.Equal("1 Batches Adjusted", Ui.LastMessage())
                    Assert.Equal("0", Scalar("select st_qty from stomas where st_cod = 'PS2P6' and st_rn = 'PS2-B'"))
                    Assert.Equal("5", Scalar("select st_qty from stomas where st_cod = 'PS2P6' and st_rn = 'PS2-A'"))
                    Assert.DoesNotContain(f.DgvMinus.Rows.Cast(Of DataGridViewRow)(), Function(r) CStr(r.Cells("Code").Value) = "PS2P6")
@@ -611,6 +616,45 @@ Public Class PurchaseJobTests
                    Ui.Until(Function() IO.File.Exists(file))
                    Assert.Contains("PS2 SHAMPOO", IO.File.ReadAllText(file, Text.Encoding.ASCII))
                    v.Close()
+                   f.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub A_GRN_is_made_from_a_pending_purchase_order()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Seed()
+                   Dim Srv As New DBService.DBService With {.Url = m_URL}
+                   For Each s In {"delete from lpodet where bi_vno = 9701; delete from lpohead where bi_vno = 9701",
+                                  "insert into lpohead (bi_vno, bi_brcod, bi_dt, bi_sucod, bi_flg) values (9701, 'HO', now(), 'PS2SUP', 'N')",
+                                  "insert into lpodet (bi_vno, bi_sno, bi_pmcod, bi_qty, bi_frq, bi_rt, bi_disper) values (9701, 1, 'PS2P1', 7, 0, 8, 0)"}
+                       Assert.True(Srv.fbUPDAquery(m_Constring, s, "", ""), s)
+                   Next
+                   Dim f = OpenFrom(Of Purchase)(m.GRNEntryToolStripMenuItem)
+                   For Each b In {New KeyValuePair(Of TextBox, String)(f.txtSupCode, "PS2SUP"), New KeyValuePair(Of TextBox, String)(f.txtBillNo, "PS2-L" & (Date.Now.Ticks Mod 100000000)),
+                                  New KeyValuePair(Of TextBox, String)(f.TxtOrdno, "9701")}
+                       ' Typed and left as Tab leaves it.
+                       b.Key.Focus()
+                       b.Key.Text = b.Value
+                       f.SelectNextControl(b.Key, True, True, True, True)
+                       Application.DoEvents()
+                   Next
+                   f.BtnReorder.PerformClick()
+                   f.BtnToFlex2.PerformClick()
+                   f.BtnLpoCon.PerformClick()
+                   Assert.Equal("PS2P1", f.KtFlex1.get_TextMatrix(1, 1))
+                   Assert.Equal(7.0, Val(f.KtFlex1.get_TextMatrix(1, 4)))
+                   Assert.Equal(56.0, Val(f.LblNet.Text))
+                   Ui.AnswerYes = True
+                   Try
+                       f.BtnUpdate.PerformClick()
+                   Finally
+                       Ui.AnswerYes = False
+                   End Try
+                   Dim grn = f.LblGrn.Text
+                   Assert.False(String.IsNullOrEmpty(grn), String.Join(" | ", Ui.Messages))
+                   Assert.Equal("7", Scalar("select sum(st_qty) from stomas where st_cod = 'PS2P1' and st_vn = '" & grn & "' and st_brcod = 'HO'"))
                    f.Close()
                End Sub)
     End Sub

@@ -17,7 +17,7 @@ Partial Public Class CreditNote
             ' both lines together are 40.
             PoleDisplay(Mid("       COUNTER" & StrDup(20, " "), 1, 20) & Mid("       CLOSED" & StrDup(20, " "), 1, 20), 0)
             Me.AutoValidate = Windows.Forms.AutoValidate.Disable
-            Me.Dispose()
+            e.Cancel = False
             Mainform.ToolStripStatusLabel1.Text = ""
         Else
             e.Cancel = True
@@ -234,7 +234,7 @@ Partial Public Class CreditNote
         Billdata.Ship2 = ""
         Billdata.Ship3 = ""
         Billdata.Ship4 = ""
-        Billdata.Orderno = ""
+        Billdata.Orderno = Trim(txtorderno.Text)
         Billdata.Addless = 0
         ' The date is sent as yyyy-MM-dd whatever the screen format is.
         Billdata.Orderdate = Format(DtpOrdt.Value, "yyyy-MM-dd")

@@ -91,7 +91,7 @@ Public Class FreeScheme
     Private Sub CompanyMaster_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Turned off so a cancelling Validating handler cannot block the form from closing.
         Me.AutoValidate = Windows.Forms.AutoValidate.Disable
-        Me.Dispose()
+        e.Cancel = False
     End Sub
     Private Sub CompanyMaster_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         ' KeyPreview is on, so a ";" typed in any box is dropped here.
@@ -100,10 +100,10 @@ Public Class FreeScheme
     Private Sub btnexit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Me.Close()
     End Sub
-    Private Sub Btnsave_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Btnsave_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Btnsave.GotFocus
         BtnSave.BackColor = Color.MidnightBlue
     End Sub
-    Private Sub Btnsave_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Btnsave_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles Btnsave.LostFocus
         BtnSave.BackColor = Color.SteelBlue
     End Sub
     Private Sub txtcode_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
