@@ -315,6 +315,14 @@ Namespace DevExpress.XtraGrid
             Return MyBase.ProcessDialogKey(keyData)
         End Function
 
+        ''' <summary>Down in an editor (which Mono's grid sees here first) posts the value, so that a line typed into the
+        ''' new-item row joins the data, then moves down.</summary>
+        Protected Overrides Function ProcessKeyPreview(ByRef m As Message) As Boolean
+            If m.Msg <> &H100 OrElse (CType(m.WParam.ToInt32(), Keys) Or ModifierKeys) <> Keys.Down OrElse Not IsCurrentCellInEditMode Then Return MyBase.ProcessKeyPreview(m)
+            If EndEdit() AndAlso Not IsCurrentCellInEditMode Then View?.CommitNewRow() : ProcessDataGridViewKey(New KeyEventArgs(Keys.Down))
+            Return True
+        End Function
+
         ''' <summary>The cell (column, row) the last mouse press was on; (-1, -1) outside the cells.</summary>
         Friend ClickedCell As New Point(-1, -1)
 
