@@ -14,6 +14,7 @@ Public Class MasterTests
                        f.TxtShort.Text = "TR"
                        f.TxtPassword.Text = "rp14"
                        f.CmdSave.PerformClick()
+                       Assert.Equal("", f.TxtCode.Text)
                        Dim r = Rows("select rm_nm, rm_sf, rm_password from repmas where rm_cod = 'T14R'")
                        Assert.Equal(1, r.Count)
                        Assert.Equal("TR", Trim(r(0)("rm_sf")))
@@ -43,7 +44,8 @@ Public Class MasterTests
                        Dim before = Ui.Messages.Count
                        f.CmdSave.PerformClick()
                        Ui.Until(Function() Ui.Messages.Count > before)
-                       Assert.Equal(m_MsgCannotSave, Ui.LastMessage())
+                       ' The message text that the login sets (M_Transalator).
+                       Assert.Equal("Invalid entry. Cannot Save", Ui.LastMessage())
                        Assert.Equal(0, Rows("select rm_cod from repmas where rm_cod = 'T14X'").Count)
                    Finally
                        CloseAll()

@@ -117,14 +117,16 @@ Public Class UserTests
                    Dim m = Ui.Login("ADMIN", "admin")
                    Try
                        Dim f = OpenFrom(Of Macid)(m.MacidSettingToolStripMenuItem)
-                       Dim dt = CType(f.DgvMac.DataSource, DataTable)
-                       dt.Rows.Add("T26-PC-ONE")
-                       dt.Rows.Add("T26-PC-TWO")
+                       TypeCell(f.DgvMac, f.DgvMac.Rows.Count - 1, "M_ID", "T26-PC-ONE")
+                       TypeCell(f.DgvMac, f.DgvMac.Rows.Count - 1, "M_ID", "T26-PC-TWO")
                        f.CmdSave.PerformClick()
                        Assert.Equal(2, Rows("select m_id from mactbl where m_id like 'T26-PC-%'").Count)
                        f = OpenFrom(Of Macid)(m.MacidSettingToolStripMenuItem)
-                       dt = CType(f.DgvMac.DataSource, DataTable)
-                       dt.Rows.Cast(Of DataRow)().First(Function(r) Trim(CStr(r("M_ID"))) = "T26-PC-ONE").Delete()
+                       ' The row selected and Delete pressed, as the grid takes the key.
+                       Dim one = f.DgvMac.Rows.Cast(Of DataGridViewRow)().First(Function(r) Trim(RnullS(r.Cells("M_ID").Value)) = "T26-PC-ONE")
+                       f.DgvMac.CurrentCell = one.Cells("M_ID")
+                       one.Selected = True
+                       GetType(DataGridView).GetMethod("ProcessDeleteKey", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.DgvMac, New Object() {Keys.Delete})
                        f.CmdSave.PerformClick()
                        Dim left = Rows("select m_id from mactbl where m_id like 'T26-PC-%'")
                        Assert.Equal(1, left.Count)
@@ -199,6 +201,30 @@ Public Class UserTests
                    Next
                    Dim changed = before.Table.Columns.Cast(Of DataColumn)().Where(Function(c) Trim(before(c.ColumnName).ToString()) <> Trim(after(c.ColumnName).ToString())).Select(Function(c) c.ColumnName & ": " & before(c.ColumnName).ToString() & " -> " & after(c.ColumnName).ToString()).ToList()
                    Assert.True(changed.Count = 0, String.Join("; ", changed))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Settings_saved_twice_keep_the_print_flags_set_to_Yes()
+        Ui.Run(Sub()
+                   Dim m = Ui.Login("ADMIN", "admin")
+                   Try
+                       Dim f = OpenFrom(Of Settings)(m.Settings)
+                       f.CmbVouRef.SelectedIndex = 1
+                       f.CmbSalesSummary.SelectedIndex = 1
+                       f.CmbCollectionsummary.SelectedIndex = 1
+                       f.CmdSave.PerformClick()
+                       CloseAll()
+                       Dim g = OpenFrom(Of Settings)(m.Settings)
+                       Assert.Equal("Yes", g.CmbVouRef.Text)
+                       Assert.Equal("Yes", g.CmbSalesSummary.Text)
+                       Assert.Equal("Yes", g.CmbCollectionsummary.Text)
+                       g.CmdSave.PerformClick()
+                       Assert.Equal("1 1 1", Scalar("select concat_ws(' ', sy_vnn, sy_ss, sy_cs) from sysc"))
+                   Finally
+                       CloseAll()
+                       Exec("update sysc set sy_vnn = '0', sy_ss = '0', sy_cs = '0'")
+                   End Try
                End Sub)
     End Sub
 

@@ -32,6 +32,8 @@ Public Class Locissue
         For Each dtrw As DataRow In Dt.Rows
             M_Dt.Rows.Add(RnullS(dtrw!LD_PMCOD), RnullS(dtrw!PM_NM), TransformN(rnull(dtrw!LD_QTY), 12, m_Iqtypos, True, ""), rnull(dtrw!LD_PMID))
         Next
+        ' Under Mono the grid's own new row loses what is typed into it, so the table keeps a blank last row instead.
+        M_Dt.Rows.Add() : M_Dt.DefaultView.AllowNew = False
         DgvItems.DataSource = M_Dt
         DgvItems.Columns("Product").Width = 400
         DgvItems.Columns("Product").ReadOnly = True
@@ -164,6 +166,11 @@ Public Class Locissue
         End If
     End Sub
 
+    ''' <summary>Typing into the blank last row gives the grid the next blank row.</summary>
+    Private Sub DgvItems_CellBeginEdit(ByVal sender As Object, ByVal e As DataGridViewCellCancelEventArgs) Handles DgvItems.CellBeginEdit
+        If e.RowIndex = M_Dt.Rows.Count - 1 Then M_Dt.Rows.Add()
+    End Sub
+
     ''' <summary>A product code typed in the grid brings its name and id; F3 in the code column searches the products.</summary>
     Private Sub DgvItems_CellEndEdit(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles DgvItems.CellEndEdit
         If DgvItems.Columns(e.ColumnIndex).Name <> "Code" Then Exit Sub
@@ -191,7 +198,7 @@ Public Class Locissue
     Private Function SaveData() As Boolean
         If Len(Trim(TxtCrCode.Text)) = 0 Then MessageBox.Show("Location not entered") : TxtCrCode.Focus() : Return False
         If Len(Trim(TxtRc.Text)) = 0 Then MessageBox.Show("Salesman not entered") : TxtRc.Focus() : Return False
-        DgvItems.EndEdit()
+        DgvItems.EndEdit() : BindingContext(M_Dt).EndCurrentEdit()
         If Not Setdata() Then MessageBox.Show("No items entered") : DgvItems.Focus() : Return False
         LocissDataFn.AddLocissue(LocissData, IIf(Editing, 1, 0))
         If LocissData.Vno = 0 Then MessageBox.Show("Not saved") : Return False

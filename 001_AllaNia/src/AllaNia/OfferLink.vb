@@ -56,6 +56,8 @@ Public Class OfferLink
         For Each dr As DataRow In Dt.Rows
             LinkDt.Rows.Add(RnullS(dr("CODE")), RnullS(dr("NAME")))
         Next
+        ' Under Mono the grid's own new row loses what is typed into it, so the table keeps a blank last row instead.
+        LinkDt.Rows.Add() : LinkDt.DefaultView.AllowNew = False
         DgvLink.DataSource = LinkDt
         DgvLink.EnableHeadersVisualStyles = False
         DgvLink.ColumnHeadersDefaultCellStyle.BackColor = Color.SteelBlue
@@ -87,6 +89,11 @@ Public Class OfferLink
         LoadGrid(Dt)
     End Sub
 
+    ''' <summary>Typing into the blank last row gives the grid the next blank row.</summary>
+    Private Sub DgvLink_CellBeginEdit(ByVal sender As Object, ByVal e As DataGridViewCellCancelEventArgs) Handles DgvLink.CellBeginEdit
+        If e.RowIndex = LinkDt.Rows.Count - 1 Then LinkDt.Rows.Add()
+    End Sub
+
     ''' <summary>A typed code gets the name of the product, brand, group or sub group it stands for.</summary>
     Private Sub DgvLink_CellEndEdit(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles DgvLink.CellEndEdit
         If DgvLink.Columns(e.ColumnIndex).Name <> "CODE" Then Exit Sub
@@ -116,7 +123,7 @@ Public Class OfferLink
 
     Private Sub BtnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSave.Click
         If Not Fdata.EXIST Then txtname.Focus() : Exit Sub
-        DgvLink.EndEdit()
+        DgvLink.EndEdit() : BindingContext(LinkDt).EndCurrentEdit()
         Dim sw As New System.IO.StringWriter
         LinkDt.TableName = "Table"
         LinkDt.WriteXml(sw)
