@@ -53,23 +53,31 @@ Public Class VoucherJobTests
     End Sub
 
     <Fact>
-    Public Sub A_contra_debits_the_bank_and_credits_cash_and_the_ledger_opens_it_in_Contravou()
+    Public Sub A_contra_typed_into_the_grid_debits_the_bank_and_credits_each_line_and_the_ledger_opens_it_in_Contravou()
         Ui.Run(Sub()
                    Dim m = Admin()
                    Account("V2CB", "V2 CONTRA BANK", "BA")
+                   Account("V2CC", "V2 CONTRA CASH", "CA")
                    Dim f = OpenFrom(Of ContraXgrid)(m.Contravoucher)
-                   f.TxtCode.Text = "V2CB"
-                   Call_(f, "TxtCode_Validating", f.TxtCode, New CancelEventArgs())
-                   Call_(f, "Txtvou_GotFocus", f.Txtvou, EventArgs.Empty)
+                   f.Txtvou.Focus()
                    Dim vn = Val(f.Txtvou.Text)
-                   Dim sp = CType(Field(f, "SpDt"), DataTable)
-                   Dim r = sp.NewRow() : r("Sn") = 1 : r("AcCode") = "CASH" : r("Branch") = "HO" : r("RefNo") = "V2C1" : r("CrAmount") = 220 : sp.Rows.Add(r)
+                   f.TxtCode.Focus()
+                   f.TxtCode.Text = "V2CB"
+                   ' Each line as typed: the account (Enter looks it up and keeps the line), its branch, its amount.
+                   Dim g = Inner(f.GridControl2)
+                   For Each l In {New With {.Code = "CASH", .Amt = "220"}, New With {.Code = "V2CC", .Amt = "30"}}
+                       Dim r = g.RowCount - 1
+                       Type(g, r, "AcCode", l.Code)
+                       Type(g, r, "Branch", "HO")
+                       Type(g, r, "CrAmount", l.Amt)
+                   Next
                    f.CmdSave.PerformClick()
                    f.Close()
                    Dim t = Lines("60", vn)
-                   Assert.Equal(2, t.Rows.Count)
-                   Posted(t, 0, "V2CB", "1", 220)
+                   Assert.Equal(3, t.Rows.Count)
+                   Posted(t, 0, "V2CB", "1", 250)
                    Posted(t, 1, "CASH", "2", 220)
+                   Posted(t, 2, "V2CC", "2", 30)
                    DrillDown(m, "V2CB", "60")
                    Ui.Until(Function() Ui.Open(Of Contravou)() IsNot Nothing AndAlso Ui.Open(Of Contravou)().Visible)
                    Dim c = Ui.Open(Of Contravou)()
@@ -127,7 +135,7 @@ Public Class VoucherJobTests
     End Sub
 
     <Fact>
-    Public Sub A_purchase_voucher_credits_the_supplier_and_debits_purchases()
+    Public Sub A_purchase_voucher_credits_the_supplier_with_its_bill_and_debits_purchases()
         Ui.Run(Sub()
                    Dim m = Admin()
                    Account("V2PU", "V2 PURCHASES", "PU")
@@ -136,6 +144,7 @@ Public Class VoucherJobTests
                    Dim vn = Val(f.Txtvou.Text)
                    f.TxtCode.Text = "S001"
                    Assert.False(Validate(f, "TxtCode_Validating", f.TxtCode))
+                   f.TxtRem.Text = "PB-17"
                    Cell(f.KtFlex1, 1, 1, "V2PU")
                    Cell(f.KtFlex1, 1, 5, "640")
                    f.CmdSave.PerformClick()
@@ -143,6 +152,12 @@ Public Class VoucherJobTests
                    Assert.Equal(2, t.Rows.Count)
                    Posted(t, 0, "S001", "2", 640)
                    Posted(t, 1, "V2PU", "1", 640)
+                   Assert.Equal("PB-17", Q("select le_rn from ledger where le_vtyp='04' and le_sn=0 and le_vn=" & vn).Rows(0)(0).ToString())
+                   ' Reopened by its number (typed, then the box left), it shows its bill number again.
+                   f.Txtvou.Focus()
+                   f.Txtvou.Text = vn.ToString()
+                   f.TxtCode.Focus()
+                   Assert.Equal("PB-17", f.TxtRem.Text)
                    f.Close()
                End Sub)
     End Sub
@@ -282,57 +297,93 @@ Public Class VoucherJobTests
                End Sub)
     End Sub
 
-    ''' <summary>A note's grid line, as typed into the screen's table.</summary>
-    Private Shared Sub NoteLine(g As DataGridView, code As String, amount As Double)
-        Dim t = CType(g.DataSource, DataTable)
-        Dim r = t.NewRow()
-        r("le_cod") = code
-        r("le_amt") = amount
-        t.Rows.Add(r)
-        g.DataSource = Nothing
-        g.DataSource = t
-        Application.DoEvents()
+    ''' <summary>A note's grid lines, each typed as a user types it: the account, Enter, the amount, Enter.</summary>
+    Private Shared Sub NoteLines(g As DataGridView, ParamArray lines() As Object)
+        For i = 0 To lines.Length - 1 Step 2
+            Type(g, i \ 2, "le_cod", CStr(lines(i)))
+            Type(g, i \ 2, "le_amt", CStr(lines(i + 1)))
+        Next
     End Sub
 
     <Fact>
-    Public Sub A_credit_note_credits_the_customer()
+    Public Sub A_credit_note_typed_into_its_grid_credits_the_customer()
         Ui.Run(Sub()
                    Dim m = Admin()
                    Account("V2SA", "V2 SALES", "SA")
+                   Account("V2SB", "V2 SALES 2", "SA")
                    Dim f = OpenFrom(Of CRNote)(m.Crnote)
                    Call_(f, "TxtVou_GotFocus", f.TxtVou, EventArgs.Empty)
                    Dim vn = Val(f.TxtVou.Text)
                    Call_(f, "TxtVou_Validating", f.TxtVou, New CancelEventArgs())
                    f.txtcode.Text = "C001"
                    f.txtBc.Text = "HO"
-                   NoteLine(f.DgvVehicle, "V2SA", 75)
+                   NoteLines(f.DgvVehicle, "V2SA", 75, "V2SB", 25)
                    f.CmdSave.PerformClick()
                    Dim t = Lines("OC", vn)
-                   Assert.Equal(2, t.Rows.Count)
-                   Posted(t, 0, "C001", "2", 75)
+                   Assert.Equal(3, t.Rows.Count)
+                   Posted(t, 0, "C001", "2", 100)
                    Posted(t, 1, "V2SA", "1", 75)
+                   Posted(t, 2, "V2SB", "1", 25)
                    f.Close()
                End Sub)
     End Sub
 
     <Fact>
-    Public Sub A_debit_note_debits_the_supplier()
+    Public Sub A_debit_note_typed_into_its_grid_debits_the_supplier()
         Ui.Run(Sub()
                    Dim m = Admin()
                    Account("V2PU", "V2 PURCHASES", "PU")
+                   Account("V2PV", "V2 PURCHASES 2", "PU")
                    Dim f = OpenFrom(Of DRNote)(m.DrNote)
                    Call_(f, "TxtVou_GotFocus", f.TxtVou, EventArgs.Empty)
                    Dim vn = Val(f.TxtVou.Text)
                    Call_(f, "TxtVou_Validating", f.TxtVou, New CancelEventArgs())
                    f.txtcode.Text = "S001"
                    f.txtBc.Text = "HO"
-                   NoteLine(f.DgvVehicle, "V2PU", 65)
+                   NoteLines(f.DgvVehicle, "V2PU", 65, "V2PV", 15)
                    f.CmdSave.PerformClick()
                    Dim t = Lines("OD", vn)
-                   Assert.Equal(2, t.Rows.Count)
-                   Posted(t, 0, "S001", "1", 65)
+                   Assert.Equal(3, t.Rows.Count)
+                   Posted(t, 0, "S001", "1", 80)
                    Posted(t, 1, "V2PU", "2", 65)
+                   Posted(t, 2, "V2PV", "2", 15)
                    f.Close()
+               End Sub)
+    End Sub
+    <Fact>
+    Public Sub A_stock_adjustment_takes_the_chosen_batchs_rate_into_the_report()
+        Ui.Run(Sub() Admin())
+        Assert.True(New DBService.DBService With {.Url = m_URL}.fbUPDAquery(m_Constring, "delete from stomas where st_cod = 'P941'; delete from promas where pm_cod = 'P941'; " &
+            "insert into promas (pm_cod, pm_nm, pm_cc, pm_un) values ('P941', 'ADJ SOAP', 'GEN', 1); " &
+            "insert into stomas (st_cod, st_pmid, st_brcod, st_bn, st_qty, st_prt, st_srt, st_nrt) select 'P941', pm_id, 'HO', 'B1', 10, 11, 15, 12.5 from promas where pm_cod = 'P941'", "", ""))
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Dim f = OpenFrom(Of StkAdj)(m.StockAdjustmentToolStripMenuItem)
+                   f.TxtPc.Focus()
+                   f.TxtPc.Text = "P941"
+                   f.TxtAqty.Focus()
+                   f.TxtAqty.Text = "2"
+                   f.BtnIadd.PerformClick()
+                   ' The batch list shows; Enter on its batch adds the line.
+                   f.Liststock.Items(0).Selected = True
+                   f.Liststock.Items(0).Focused = True
+                   Press(f.Liststock, Keys.Enter)
+                   Assert.Equal(1, f.DgvVehicle.Rows.Cast(Of DataGridViewRow)().Count(Function(x) Convert.ToString(x.Cells("ad_spcod").Value) = "P941"))
+                   f.CmdUpdate.PerformClick()
+                   For Each v In Application.OpenForms.OfType(Of Rpt_Viewer)().ToList()
+                       v.Close()
+                   Next
+                   f.Close()
+                   Dim l = OpenFrom(Of StkAdjListNew)(m.StockAdjustmentReportToolStripMenuItem)
+                   l.DtpFr.Value = m_Date.AddDays(-1)
+                   l.DtPto.Value = m_Date
+                   l.txtBc.Text = "HO"
+                   l.BtnOk.PerformClick()
+                   Dim t = CType(l.DgvAdj.DataSource, DataTable)
+                   Dim r = t.Rows.Cast(Of DataRow)().Single(Function(x) Convert.ToString(x("ad_cod")) = "P941")
+                   Assert.Equal(12.5, CDbl(r("ad_rate")))
+                   Assert.Equal(25.0, CDbl(r("ad_value")))
+                   l.Close()
                End Sub)
     End Sub
 End Class
