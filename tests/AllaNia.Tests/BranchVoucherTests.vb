@@ -2,8 +2,7 @@ Imports System.ComponentModel
 Imports allaNia
 
 ''' <summary>Typing into a grid as a user does: the cell is made current (a click), its editor opened,
-''' the text typed into it, and a key pressed through the path a keystroke takes (PreProcessMessage,
-''' then the grid's own key handling).</summary>
+''' the text typed into it, and a key pressed through the path a keystroke takes (Screens.Key).</summary>
 Friend Module GridTyping
     ''' <summary>The grid inside a DevExpress GridControl.</summary>
     Function Inner(grid As DevExpress.XtraGrid.GridControl) As DataGridView
@@ -21,22 +20,8 @@ Friend Module GridTyping
         Next
         g.BeginEdit(True)
         g.EditingControl.Text = text
-        Press(g.EditingControl, Keys.Enter)
+        Key(g.EditingControl, Keys.Enter)
     End Sub
-
-    Sub Press(c As Control, key As Keys)
-        Keyboard.Press(c, key)
-    End Sub
-
-    ''' <summary>A key down as the message loop delivers it: PreProcessMessage, then, when that leaves it,
-    ''' the control's own window procedure (which Mono's ReflectMessage calls).</summary>
-    Private Class Keyboard
-        Inherits Control
-        Shared Sub Press(c As Control, key As Keys)
-            Dim m = Message.Create(c.Handle, &H100, New IntPtr(key), IntPtr.Zero)
-            If Not c.PreProcessMessage(m) Then ReflectMessage(c.Handle, m)
-        End Sub
-    End Class
 End Module
 
 ''' <summary>Branch-wise vouchers (Transactions > Branchwise …): grid lines typed or entered into the

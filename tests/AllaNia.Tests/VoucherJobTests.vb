@@ -367,7 +367,7 @@ Public Class VoucherJobTests
                    ' The batch list shows; Enter on its batch adds the line.
                    f.Liststock.Items(0).Selected = True
                    f.Liststock.Items(0).Focused = True
-                   Press(f.Liststock, Keys.Enter)
+                   Key(f.Liststock, Keys.Enter)
                    Assert.Equal(1, f.DgvVehicle.Rows.Cast(Of DataGridViewRow)().Count(Function(x) Convert.ToString(x.Cells("ad_spcod").Value) = "P941"))
                    f.CmdUpdate.PerformClick()
                    For Each v In Application.OpenForms.OfType(Of Rpt_Viewer)().ToList()
