@@ -78,6 +78,12 @@ Partial Public Class Paymentvoucher
             TxtCode_Validating(Me, Nothing)
 
             ClearColgrid()
+            ' The cheque layouts the cheque print offers, as PDC Out lists them.
+            CmbRpt.Items.Clear()
+            For Each Fl As String In Directory.GetFiles(Application.StartupPath & "\Reports", "CHEQUE*.RPT")
+                CmbRpt.Items.Add(Path.GetFileName(Fl))
+            Next
+            CmbRpt.SelectedIndex = 0
 
         Catch
         End Try
