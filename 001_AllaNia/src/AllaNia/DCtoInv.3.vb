@@ -67,13 +67,14 @@ Namespace allaNia
                                                               rnull(Dr1("SH_CURRATE")), rnull(Dr1("SH_EXPORT")), rnull(Dr1("SH_DECPOS")))
 
             Next
-            DgvPend.DataSource = Dt3
-            ' Sel is added after the table is bound, so it shows as the last grid column. Its
-            ' default of False leaves every note unselected at first.
+            ' Sel is added last, so it shows as the last grid column, and before the table is
+            ' bound, so that the grid has a column for it. Its default of False leaves every note
+            ' unselected at first.
             myDataColumn = New DataColumn("Sel")
             myDataColumn.DataType = Type.GetType("System.Boolean")
             myDataColumn.DefaultValue = False
             Dt3.Columns.Add(myDataColumn)
+            DgvPend.DataSource = Dt3
             DgvPend.EnableHeadersVisualStyles = False
             DgvPend.ColumnHeadersDefaultCellStyle.BackColor = Color.DarkSeaGreen
             DgvPend.ColumnHeadersDefaultCellStyle.ForeColor = Color.White

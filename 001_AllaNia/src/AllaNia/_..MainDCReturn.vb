@@ -204,14 +204,14 @@ Partial Public Class DCReturn
                 Dt.Rows.Add(RnullS(DCDtr("SH_NO")), Format(DCDtr("SH_DT"), "dd/MM/yyyy"), rnull(DCDtr("SH_ID")), RnullS(DCDtr("SH_RC")))
             End If
         Next
-        Me.DgvPend.DataSource = Dt
         Dim DcCol As New DataColumn("Sel")
         DcCol.DataType = System.Type.GetType("System.Boolean")
         DcCol.DefaultValue = False
 
-        ' Sel is added after the table is bound, so it comes after the other columns, and every
-        ' row starts unselected.
+        ' Sel comes after the other columns, and every row starts unselected. It is added before
+        ' the table is bound, so that the grid has a column for it.
         Dt.Columns.Add(DcCol)
+        Me.DgvPend.DataSource = Dt
 
         DgvPend.EnableHeadersVisualStyles = False
         DgvPend.ColumnHeadersDefaultCellStyle.BackColor = Color.DarkSeaGreen
