@@ -607,7 +607,7 @@ Partial Public Class BRJVMCRXgrid
             End If
             ' Bills are written back and the panel closes after Escape or once focus has moved to
             ' another control.
-            If Esc = True Or Me.ActiveControl.Name <> "ColGrid" Then
+            If Esc = True Or Me.ActiveControl?.Name <> "ColGrid" Then
                 If CheckColtotal() Then
                     Fill_BillBack(CInt(Val(Lblslno.Text)), Trim(Lblslno.Tag), Val(LblCabank.Tag), Val(TxtNar.Tag))
                     FraCol.Visible = False

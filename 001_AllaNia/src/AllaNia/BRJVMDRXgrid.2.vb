@@ -25,7 +25,7 @@ Partial Public Class BRJVMDRXgrid
             If e.KeyCode = Keys.Enter Then
                 ' Enter acts as Tab except on buttons, grids and the DevExpress mask box, where
                 ' Enter already has a job of its own.
-                If TypeOf Me.ActiveControl Is Button Or TypeOf Me.ActiveControl Is DataGridView Or TypeOf Me.ActiveControl Is TextBoxMaskBox Or Me.ActiveControl.Name = "GridControl2" Then
+                If TypeOf Me.ActiveControl Is Button Or TypeOf Me.ActiveControl Is DataGridView Or TypeOf Me.ActiveControl Is TextBoxMaskBox Or Me.ActiveControl?.Name = "GridControl2" Then
                     Return
                 End If
                 SendKeys.Send("{tab}")

@@ -20,7 +20,7 @@ Partial Public Class BRMCRVOUXgrid
             If e.KeyCode = Keys.Enter Then
                 ' Enter acts as Tab, except on buttons, grids and the DevExpress mask box, where
                 ' Enter keeps its own handling.
-                If TypeOf Me.ActiveControl Is Button Or TypeOf Me.ActiveControl Is DataGridView Or TypeOf Me.ActiveControl Is DevExpress.XtraEditors.TextBoxMaskBox Or Me.ActiveControl.Name = "GridControl2" Then
+                If TypeOf Me.ActiveControl Is Button Or TypeOf Me.ActiveControl Is DataGridView Or TypeOf Me.ActiveControl Is DevExpress.XtraEditors.TextBoxMaskBox Or Me.ActiveControl?.Name = "GridControl2" Then
                     Exit Sub
                 Else
                     SendKeys.Send("{tab}")

@@ -398,7 +398,7 @@ Partial Public Class BRMCRVOUXgrid
             End If
             ' Allocations are written back when Escape was pressed or focus moved to another
             ' control.
-            If Esc Or Me.ActiveControl.Name <> "ColGrid" Then
+            If Esc Or Me.ActiveControl?.Name <> "ColGrid" Then
 
                 If CheckColtotal() Then
                     ' The line number and ids are carried in Lblslno, its Tag and the Tag values

@@ -26,7 +26,7 @@ Partial Public Class BRMDRVOUXgrid
             If e.KeyCode = Keys.Enter Then
                 ' Enter acts as Tab except on buttons, grids and grid editors, where Enter has its
                 ' own use.
-                If TypeOf ActiveControl Is Button Or TypeOf ActiveControl Is DataGridView Or TypeOf ActiveControl Is DevExpress.XtraEditors.TextBoxMaskBox Or ActiveControl.Name = "GridControl2" Then
+                If TypeOf ActiveControl Is Button Or TypeOf ActiveControl Is DataGridView Or TypeOf ActiveControl Is DevExpress.XtraEditors.TextBoxMaskBox Or ActiveControl?.Name = "GridControl2" Then
                     Exit Sub
                 End If
                 System.Windows.Forms.SendKeys.Send("{tab}")

@@ -370,7 +370,7 @@ Partial Public Class BRMDRVOUXgrid
             ' Allocations are written back through Fill_BillBack only when the user pressed Escape
             ' or moved off the grid. The line number and its keys come from the Text and Tag of
             ' the labels and text boxes.
-            If Esc Or Me.ActiveControl.Name <> "ColGrid" Then
+            If Esc Or Me.ActiveControl?.Name <> "ColGrid" Then
                 If CheckColtotal() Then
                     Fill_BillBack(CInt(Val(Lblslno.Text)), Trim(Lblslno.Tag), Val(LblCabank.Tag), Val(TxtNar.Tag))
                     FraCol.Visible = False

@@ -30,7 +30,7 @@ Partial Public Class BRPDCINXgrid
             If e.KeyCode = Keys.Enter Then
                 ' Enter acts as Tab except on buttons, grids and mask editors, where Enter is left
                 ' to the control.
-                If TypeOf Me.ActiveControl Is Button Or TypeOf Me.ActiveControl Is DataGridView Or TypeOf Me.ActiveControl Is DevExpress.XtraEditors.TextBoxMaskBox Or Me.ActiveControl.Name = "GridControl2" Then
+                If TypeOf Me.ActiveControl Is Button Or TypeOf Me.ActiveControl Is DataGridView Or TypeOf Me.ActiveControl Is DevExpress.XtraEditors.TextBoxMaskBox Or Me.ActiveControl?.Name = "GridControl2" Then
                     Exit Sub
                 End If
                 SendKeys.Send("{tab}")

@@ -22,7 +22,7 @@ Partial Public Class BRPDCOUTXgrid
             If e.KeyCode = Keys.Enter Then
                 ' Enter moves to the next control like Tab, except on buttons, grids and the
                 ' grid's in-place editor, where Enter keeps its own use.
-                If TypeOf Me.ActiveControl Is Button Or TypeOf Me.ActiveControl Is DataGridView Or TypeOf Me.ActiveControl Is DevExpress.XtraEditors.TextBoxMaskBox Or Me.ActiveControl.Name = "GridControl2" Then
+                If TypeOf Me.ActiveControl Is Button Or TypeOf Me.ActiveControl Is DataGridView Or TypeOf Me.ActiveControl Is DevExpress.XtraEditors.TextBoxMaskBox Or Me.ActiveControl?.Name = "GridControl2" Then
 
                 Else
                     SendKeys.Send("{tab}")

@@ -493,7 +493,7 @@ Partial Public Class BRPDCinZENNOMEX
 
             ' The bill dialog closes when Escape was pressed or focus moved to another control.
             ' The adjustments are then written back for the line in Lblslno.
-            If Esc = True Or Me.ActiveControl.Name <> "ColGrid" Then
+            If Esc = True Or Me.ActiveControl?.Name <> "ColGrid" Then
                 If CheckColtotal() = True Then
                     Fill_BillBack(Val(Lblslno.Text), Trim(Lblslno.Tag), Val(LblCabank.Tag), Val(TxtNar.Tag))
                     FraCol.Visible = False

@@ -448,7 +448,7 @@ Partial Public Class BRPaymentvoucherZENNOMEX
     Private Sub ColGrid_LostFocus(sender As Object, e As EventArgs) Handles ColGrid.LostFocus
         Try
             If ColGrid.Tag = "Y" Then Exit Sub
-            If Esc = True Or Me.ActiveControl.Name <> "ColGrid" Then
+            If Esc = True Or Me.ActiveControl?.Name <> "ColGrid" Then
 
 
                 If CheckColtotal() = True Then

@@ -24,7 +24,7 @@ Partial Public Class BRPayvouAdvXgrid
             If e.KeyCode = Keys.Enter Then
                 ' Enter acts as Tab except on buttons, grids and the grid's in-cell editor, where
                 ' Enter keeps its own meaning.
-                If TypeOf ActiveControl Is Button Or TypeOf ActiveControl Is DataGridView Or TypeOf ActiveControl Is DevExpress.XtraEditors.TextBoxMaskBox Or ActiveControl.Name = "GridControl2" Then Exit Sub
+                If TypeOf ActiveControl Is Button Or TypeOf ActiveControl Is DataGridView Or TypeOf ActiveControl Is DevExpress.XtraEditors.TextBoxMaskBox Or ActiveControl?.Name = "GridControl2" Then Exit Sub
                 SendKeys.Send("{tab}")
             End If
         Catch

@@ -217,7 +217,7 @@ Partial Public Class BRPayvouAdvXgrid
             If ColGrid.Tag = "Y" Then Exit Sub
             ' The panel closes on Escape or when focus has moved to another control. Fill_BillBack
             ' runs before FraCol is hidden.
-            If Esc Or Me.ActiveControl.Name <> "ColGrid" Then
+            If Esc Or Me.ActiveControl?.Name <> "ColGrid" Then
                 If CheckColtotal() Then
                     Fill_BillBack(Val(Lblslno.Text), Trim(Lblslno.Tag), Val(LblCabank.Tag), Val(TxtNar.Tag))
                     FraCol.Visible = False

@@ -20,7 +20,7 @@ Partial Public Class BRPayvouXgrid
             If e.KeyCode = Keys.Enter Then
                 ' On buttons, grids and the grid's mask editor, Enter keeps its own meaning
                 ' instead of moving focus.
-                If TypeOf Me.ActiveControl Is Button Or TypeOf Me.ActiveControl Is DataGridView Or TypeOf Me.ActiveControl Is DevExpress.XtraEditors.TextBoxMaskBox Or Me.ActiveControl.Name = "GridControl2" Then
+                If TypeOf Me.ActiveControl Is Button Or TypeOf Me.ActiveControl Is DataGridView Or TypeOf Me.ActiveControl Is DevExpress.XtraEditors.TextBoxMaskBox Or Me.ActiveControl?.Name = "GridControl2" Then
                     Exit Sub
                 Else
                     SendKeys.Send("{tab}")

@@ -146,7 +146,7 @@ Partial Public Class BRPayvouXgrid
             If ColGrid.Tag = "Y" Then Exit Sub
             ' The totals are written back only when Escape was pressed or focus has left ColGrid.
             ' A focus change inside the grid does nothing.
-            If Esc = True Or Me.ActiveControl.Name <> "ColGrid" Then
+            If Esc = True Or Me.ActiveControl?.Name <> "ColGrid" Then
                 If CheckColtotal() = True Then
                     Fill_BillBack(Val(Lblslno.Text), Trim(Lblslno.Tag), Val(LblCabank.Tag), Val(TxtNar.Tag))
                     FraCol.Visible = False

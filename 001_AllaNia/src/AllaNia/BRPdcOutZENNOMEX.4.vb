@@ -386,7 +386,7 @@ Partial Public Class BRPdcOutZENNOMEX
         Try
             If ColGrid.Tag = "Y" Then Exit Sub
             ' The bill panel closes when Escape was pressed or focus has moved to another control.
-            If Esc = True Or Me.ActiveControl.Name <> "ColGrid" Then
+            If Esc = True Or Me.ActiveControl?.Name <> "ColGrid" Then
                 If CheckColtotal() = True Then
                     Fill_BillBack(Val(Lblslno.Text), Trim(Lblslno.Tag), Val(LblCabank.Tag), Val(TxtNar.Tag))
                     FraCol.Visible = False

@@ -21,7 +21,7 @@ Partial Public Class BRRctvouAdvXgrid
             If e.KeyCode = Keys.Enter Then
                 ' Enter acts as Tab except on buttons, grids and DevExpress mask editors, where
                 ' Enter has its own use.
-                If TypeOf Me.ActiveControl Is Button Or TypeOf Me.ActiveControl Is DataGridView Or TypeOf Me.ActiveControl Is DevExpress.XtraEditors.TextBoxMaskBox Or Me.ActiveControl.Name = "GridControl2" Then
+                If TypeOf Me.ActiveControl Is Button Or TypeOf Me.ActiveControl Is DataGridView Or TypeOf Me.ActiveControl Is DevExpress.XtraEditors.TextBoxMaskBox Or Me.ActiveControl?.Name = "GridControl2" Then
                     Exit Sub
                 End If
                 SendKeys.Send("{tab}")

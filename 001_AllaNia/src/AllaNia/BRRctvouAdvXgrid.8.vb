@@ -473,7 +473,7 @@ Partial Public Class BRRctvouAdvXgrid
     Private Sub ColGrid_LostFocus(sender As Object, e As EventArgs) Handles ColGrid.LostFocus
         Try
             If ColGrid.Tag = "Y" Then Exit Sub
-            If Esc Or Me.ActiveControl.Name <> "ColGrid" Then
+            If Esc Or Me.ActiveControl?.Name <> "ColGrid" Then
                 If CheckColtotal() Then
                     Fill_BillBack(Val(Lblslno.Text), Trim(Lblslno.Tag), Val(LblCabank.Tag), Val(TxtNar.Tag))
                     FraCol.Visible = False

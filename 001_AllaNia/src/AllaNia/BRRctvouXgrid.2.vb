@@ -26,7 +26,7 @@ Partial Public Class BRRctvouXgrid
             If e.KeyCode = Keys.Enter Then
                 ' Enter acts as Tab, except on buttons, grids and grid editors, where Enter has
                 ' its own use.
-                If TypeOf Me.ActiveControl Is Button Or TypeOf Me.ActiveControl Is DataGridView Or TypeOf Me.ActiveControl Is DevExpress.XtraEditors.TextBoxMaskBox Or Me.ActiveControl.Name = "GridControl2" Then
+                If TypeOf Me.ActiveControl Is Button Or TypeOf Me.ActiveControl Is DataGridView Or TypeOf Me.ActiveControl Is DevExpress.XtraEditors.TextBoxMaskBox Or Me.ActiveControl?.Name = "GridControl2" Then
                 Else
                     SendKeys.Send("{tab}")
                 End If

@@ -167,7 +167,7 @@ Partial Public Class BRRctvouXgrid
             If ColGrid.Tag = "Y" Then Exit Sub
             ' The collection panel is written back and closed when Escape was pressed or focus
             ' went to another control.
-            If Esc Or Me.ActiveControl.Name <> "ColGrid" Then
+            If Esc Or Me.ActiveControl?.Name <> "ColGrid" Then
                 If CheckColtotal() Then
                     Fill_BillBack(Val(Lblslno.Text), Trim(Lblslno.Tag), Val(LblCabank.Tag), Val(TxtNar.Tag))
                     FraCol.Visible = False

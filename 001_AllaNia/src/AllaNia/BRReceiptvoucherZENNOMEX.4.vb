@@ -430,7 +430,7 @@ Partial Public Class BRReceiptvoucherZENNOMEX
             If ColGrid.Tag = "Y" Then Exit Sub
             ' When the panel closes, the adjustments are written back by Fill_BillBack for the
             ' main grid line identified by Lblslno, before the main panels are enabled again.
-            If Esc = True Or Me.ActiveControl.Name <> "ColGrid" Then
+            If Esc = True Or Me.ActiveControl?.Name <> "ColGrid" Then
 
                 If CheckColtotal() Then
                     Call Fill_BillBack(Val(Lblslno.Text), Trim(Lblslno.Tag), Val(LblCabank.Tag), Val(TxtNar.Tag))

@@ -64,7 +64,7 @@ Public Class BarcodeForm
     ''' button, so closing does not trigger a load.
     ''' </summary>
     Private Sub txtcode_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtcode.Validating
-        If Me.ActiveControl.Name = "BtnBarclose" Or Me.ActiveControl.Name = "OptGrn" Or Me.ActiveControl.Name = "OptMas" Then Exit Sub
+        If Me.ActiveControl?.Name = "BtnBarclose" Or Me.ActiveControl?.Name = "OptGrn" Or Me.ActiveControl?.Name = "OptMas" Then Exit Sub
         ' Under Mono the end of each edit in the grid passes the focus through this box on its way
         ' back to the grid: the layout of the code already loaded is not read again over the edits.
         If LoadedCode IsNot Nothing AndAlso LoadedCode = txtcode.Text Then Exit Sub

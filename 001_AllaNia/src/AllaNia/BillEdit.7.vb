@@ -115,7 +115,7 @@ Partial Public Class BillEdit
     End Sub
 
     Private Sub TxtCashPaid_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtCashPaid.Validating
-        If Me.ActiveControl.Name = "CmbCurrency" Then
+        If Me.ActiveControl?.Name = "CmbCurrency" Then
             Exit Sub
         End If
 
@@ -253,7 +253,7 @@ Partial Public Class BillEdit
         If BtnCancel.Focused Or btnexit.Focused Or BtnCopy.Focused Or CmbBtyp.Focused Then Exit Sub
         ' Cashier branches may leave the customer code blank.
         If Len(Trim(TxtCrCode.Text)) = 0 And (BRdata.Brcashier = 1) Then Exit Sub
-        If Me.ActiveControl.Name = "BtnPayexit" Then Exit Sub
+        If Me.ActiveControl?.Name = "BtnPayexit" Then Exit Sub
         ' For type 1 the code is a branch. It must not be this branch. It is swapped for that
         ' branch's account code. BRdata is then reloaded for this branch, because later code reads
         ' BRdata as the current branch.

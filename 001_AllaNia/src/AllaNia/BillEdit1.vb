@@ -155,7 +155,7 @@ cloop:
         If CmbCtyp.Focused Then Exit Sub
         ' Skips the lookup when leaving toward the close button or when the copy panel is hidden,
         ' so the panel can be closed without a valid bill number.
-        If Me.ActiveControl.Name = "BtnCopyExit" Or GrpCopy.Visible = False Then Exit Sub
+        If Me.ActiveControl?.Name = "BtnCopyExit" Or GrpCopy.Visible = False Then Exit Sub
         ' Bill type is the combo position plus one as text, so the first entry is type "1".
         Billdata.Billno = Trim(TxtCno.Text) : Billdata.Billtype = Trim(Str(CmbCtyp.SelectedIndex + 1))
         BilldataFn.GetBillHead(Billdata, TxtCopybranch.Text)

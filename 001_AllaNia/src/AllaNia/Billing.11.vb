@@ -374,7 +374,7 @@ Partial Public Class Billing
     End Sub
 
     Private Sub TxtCashPaid_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtCashPaid.Validating
-        If Me.ActiveControl.Name = "CmbCurrency" Then
+        If Me.ActiveControl?.Name = "CmbCurrency" Then
             Exit Sub
         End If
 
@@ -387,7 +387,7 @@ Partial Public Class Billing
         End If
         ' Skips the lookup when the user is leaving through the exit button or the panel is
         ' hidden, so a failed lookup cannot trap focus.
-        If Me.ActiveControl.Name = "BtnCopyExit" Or GrpCopy.Visible = False Then
+        If Me.ActiveControl?.Name = "BtnCopyExit" Or GrpCopy.Visible = False Then
             Exit Sub
         End If
         Billdata.Billno = Trim(TxtCno.Text)

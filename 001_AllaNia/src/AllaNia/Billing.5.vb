@@ -42,7 +42,7 @@ Partial Public Class Billing
         If (Len(Trim(TxtCrCode.Text)) = 0 And BRdata.Brcashier = 1) Then
             Exit Sub
         End If
-        If Me.ActiveControl.Name = "BtnPayexit" Then Exit Sub
+        If Me.ActiveControl?.Name = "BtnPayexit" Then Exit Sub
         Dim Od As New DataSet
         ' Transfer bills take a branch code. It must differ from this branch and is replaced by
         ' that branch's account code.
@@ -490,7 +490,7 @@ Partial Public Class Billing
     Private Sub TxtLno_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtLno.Validating
 
         ' Runs only while the cancel panel is open and not being closed.
-        If Me.ActiveControl.Name = "BtnCancelClose" Or GrpCancel.Visible = False Then Exit Sub
+        If Me.ActiveControl?.Name = "BtnCancelClose" Or GrpCancel.Visible = False Then Exit Sub
         Try
             Billdata.Billno = Trim(TxtLno.Text)
             Billdata.Billtype = Trim(Str(CmbCtype.SelectedIndex + 1))

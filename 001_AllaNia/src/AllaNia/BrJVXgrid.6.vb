@@ -302,7 +302,7 @@ NextBill:
             If ColGrid.Tag = "Y" Then Exit Sub
             ' Leaving the grid, either by Esc or by focus moving elsewhere, saves the allocations
             ' and closes the frame.
-            If Esc = True Or Not Me.ActiveControl.Name = "ColGrid" Then
+            If Esc = True Or Not Me.ActiveControl?.Name = "ColGrid" Then
                 If CheckColtotal() = True Then
                     Fill_BillBack(Val(Lblslno.Text), Trim(Lblslno.Tag), Val(GridControl2.Tag), Val(TxtNar.Tag))
                     FraCol.Visible = False

@@ -25,7 +25,7 @@ Partial Public Class BrJVXgrid
     Private Sub BrJVXgrid_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         Try
             If e.KeyCode = Keys.Enter Then
-                If TypeOf Me.ActiveControl Is Button Or TypeOf Me.ActiveControl Is DataGridView Or TypeOf Me.ActiveControl Is TextBoxMaskBox Or Me.ActiveControl.Name = "GridControl2" Then
+                If TypeOf Me.ActiveControl Is Button Or TypeOf Me.ActiveControl Is DataGridView Or TypeOf Me.ActiveControl Is TextBoxMaskBox Or Me.ActiveControl?.Name = "GridControl2" Then
                     Return
                 End If
                 SendKeys.Send("{tab}")

@@ -626,7 +626,7 @@ Nextrec:
     Private Sub TxtVou_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles TxtVou.Validating
         Try
             ' Pressing Close must not be blocked by an invalid voucher number.
-            If Me.ActiveControl.Name = "cmdExit" Then Exit Sub
+            If Me.ActiveControl?.Name = "cmdExit" Then Exit Sub
             If Len(Trim(TxtVou.Text)) = 0 Then
                 e.Cancel = True
                 Exit Sub
@@ -1116,7 +1116,7 @@ Nextrec:
             If ColGrid.Tag = "Y" Then Exit Sub
             ' The adjustments are written back when Escape was pressed or when focus moved to
             ' another control.
-            If Esc Or Me.ActiveControl.Name <> "ColGrid" Then
+            If Esc Or Me.ActiveControl?.Name <> "ColGrid" Then
                 If CheckColtotal() Then
                     Call Fill_BillBack(Val(Lblslno.Text), Trim(Lblslno.Tag), Val(LblCabank.Tag))
                     FraCol.Visible = False

@@ -97,7 +97,7 @@ Public Class CashRctMST
 
             End If
         ElseIf e.KeyCode = Keys.Enter Then
-            If TypeOf Me.ActiveControl Is Button Or TypeOf Me.ActiveControl Is DataGridView Or TypeOf Me.ActiveControl Is AxProject1.AxKtFlex Or TypeOf Me.ActiveControl Is DevExpress.XtraEditors.TextBoxMaskBox OrElse Me.ActiveControl.Name = "GridControl1" Then
+            If TypeOf Me.ActiveControl Is Button Or TypeOf Me.ActiveControl Is DataGridView Or TypeOf Me.ActiveControl Is AxProject1.AxKtFlex Or TypeOf Me.ActiveControl Is DevExpress.XtraEditors.TextBoxMaskBox OrElse Me.ActiveControl?.Name = "GridControl1" Then
                 Exit Sub
             Else
                 SendKeys.Send("{tab}")

@@ -110,7 +110,7 @@ Public Class ChRCTMST
         ElseIf e.KeyCode = Keys.Enter Then
 
             ' Enter acts as Tab except on these controls, where Enter has its own handling.
-            If TypeOf Me.ActiveControl Is Button Or TypeOf Me.ActiveControl Is DataGridView Or TypeOf Me.ActiveControl Is AxProject1.AxKtFlex Or TypeOf Me.ActiveControl Is DevExpress.XtraEditors.TextBoxMaskBox Or Me.ActiveControl.Name = "GridControl1" Then
+            If TypeOf Me.ActiveControl Is Button Or TypeOf Me.ActiveControl Is DataGridView Or TypeOf Me.ActiveControl Is AxProject1.AxKtFlex Or TypeOf Me.ActiveControl Is DevExpress.XtraEditors.TextBoxMaskBox Or Me.ActiveControl?.Name = "GridControl1" Then
                 Exit Sub
             End If
             SendKeys.Send("{tab}")

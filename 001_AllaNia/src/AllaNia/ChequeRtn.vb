@@ -66,7 +66,7 @@ Public Class ChequeRtn
         ElseIf e.KeyCode = Keys.Enter Then
             ' Enter acts as Tab except on buttons, grids and mask editors, where Enter keeps its
             ' own meaning.
-            If TypeOf Me.ActiveControl Is Button Or TypeOf Me.ActiveControl Is DataGridView Or TypeOf Me.ActiveControl Is AxProject1.AxKtFlex Or TypeOf Me.ActiveControl Is DevExpress.XtraEditors.TextBoxMaskBox Or Me.ActiveControl.Name = "GridControl1" Then
+            If TypeOf Me.ActiveControl Is Button Or TypeOf Me.ActiveControl Is DataGridView Or TypeOf Me.ActiveControl Is AxProject1.AxKtFlex Or TypeOf Me.ActiveControl Is DevExpress.XtraEditors.TextBoxMaskBox Or Me.ActiveControl?.Name = "GridControl1" Then
                 Exit Sub
             End If
             SendKeys.Send("{tab}")

@@ -39,7 +39,7 @@ Partial Public Class ContraXgrid
                 ' own meaning.
                 If TypeOf Me.ActiveControl Is Button _
                  Or TypeOf Me.ActiveControl Is DataGridView _
-                 Or TypeOf Me.ActiveControl Is DevExpress.XtraEditors.TextBoxMaskBox Or Me.ActiveControl.Name = "GridControl2" Then Exit Sub
+                 Or TypeOf Me.ActiveControl Is DevExpress.XtraEditors.TextBoxMaskBox Or Me.ActiveControl?.Name = "GridControl2" Then Exit Sub
                 SendKeys.Send("{tab}")
             End If
         Catch

@@ -395,7 +395,7 @@ exitsub:
             If ColGrid.Tag = "Y" Then Exit Sub
             ' The bill split is written back whenever the grid loses focus through Esc or because
             ' another control became active.
-            If Esc Or Me.ActiveControl.Name <> "ColGrid" Then
+            If Esc Or Me.ActiveControl?.Name <> "ColGrid" Then
                 If CheckColtotal() Then
                     Fill_BillBack(Val(Lblslno.Text), Trim(Lblslno.Tag), Val(LblCabank.Tag), Val(TxtNar.Tag))
                     FraCol.Visible = False

@@ -85,7 +85,7 @@ Namespace allaNia
             Try
                 If ColGrid.Tag = "Y" Then Exit Sub
                 ' The panel closes only on Escape or when focus has left ColGrid.
-                If Esc Or (Me.ActiveControl.Name <> "ColGrid") Then
+                If Esc Or (Me.ActiveControl?.Name <> "ColGrid") Then
 
                     If CheckColtotal() Then
 

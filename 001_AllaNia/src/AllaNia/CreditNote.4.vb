@@ -30,7 +30,7 @@ Partial Public Class CreditNote
             ' Validation is skipped when focus moves to one of the form's buttons, so the user can
             ' cancel or leave with an invalid account code.
             If Me.BtnCancel.Focused = True Or btnexit.Focused = True Or BtnCopy.Focused = True Or BtnUpdate.Focused = True Then Exit Sub
-            If Me.ActiveControl.Name = "BtnPayexit" Then Exit Sub
+            If Me.ActiveControl?.Name = "BtnPayexit" Then Exit Sub
             CusdataFn.GetAcmas(.Text, Cusdata, DbService1)
             If Cusdata.AcExists Then
                 ' Only accounts whose Actyp is "1" are accepted. Cancelling keeps focus in this

@@ -148,7 +148,7 @@ Partial Public Class DCReturn
 
     Private Sub TxtCashPaid_Validating(sender As Object, e As CancelEventArgs)
 
-        If Me.ActiveControl.Name = "CmbCurrency" Then Exit Sub
+        If Me.ActiveControl?.Name = "CmbCurrency" Then Exit Sub
 
 
     End Sub
@@ -539,7 +539,7 @@ Partial Public Class DCReturn
     End Sub
 
     Private Sub TxtLno_Validating(sender As Object, e As CancelEventArgs) Handles TxtLno.Validating
-        If Me.ActiveControl.Name = "BtnCancelClose" Or Not GrpCancel.Visible Then Exit Sub
+        If Me.ActiveControl?.Name = "BtnCancelClose" Or Not GrpCancel.Visible Then Exit Sub
         Try
 
             Billdata.Billno = Trim(TxtLno.Text)

@@ -269,7 +269,7 @@ flow:
     End Sub
 
     Private Sub TxtCashPaid_Validating(sender As Object, e As CancelEventArgs) Handles TxtCashPaid.Validating
-        If Me.ActiveControl.Name = "CmbCurrency" Then Exit Sub
+        If Me.ActiveControl?.Name = "CmbCurrency" Then Exit Sub
     End Sub
 
     Private Sub TxtCrCode_GotFocus(sender As Object, e As EventArgs) Handles TxtCrCode.GotFocus
@@ -300,7 +300,7 @@ flow:
             Exit Sub
         End If
         If Len(Trim(TxtCrCode.Text)) = 0 And BRdata.Brcashier = 1 Then Exit Sub
-        If Me.ActiveControl.Name = "BtnPayexit" Then Exit Sub
+        If Me.ActiveControl?.Name = "BtnPayexit" Then Exit Sub
         If CmbBtyp.SelectedIndex = 1 Then
             ' For transfers, the code entered is a branch code and may not be the current branch.
             ' It is replaced with that branch's account code.

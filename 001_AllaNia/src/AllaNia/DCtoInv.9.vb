@@ -158,7 +158,7 @@ Partial Public Class DCtoInv
         End If
         ' Skips the lookup when the user is leaving through the exit button or the panel is
         ' hidden, so a failed lookup cannot trap focus.
-        If Me.ActiveControl.Name = "BtnCopyExit" Or GrpCopy.Visible = False Then
+        If Me.ActiveControl?.Name = "BtnCopyExit" Or GrpCopy.Visible = False Then
             Exit Sub
         End If
         Billdata.Billno = Trim(TxtCno.Text)
@@ -194,7 +194,7 @@ Partial Public Class DCtoInv
     Private Sub TxtLno_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtLno.Validating
 
         ' Runs only while the cancel panel is open and not being closed.
-        If Me.ActiveControl.Name = "BtnCancelClose" Or GrpCancel.Visible = False Then Exit Sub
+        If Me.ActiveControl?.Name = "BtnCancelClose" Or GrpCancel.Visible = False Then Exit Sub
         Try
             Billdata.Billno = Trim(TxtLno.Text)
             Billdata.Billtype = Trim(Str(CmbCtype.SelectedIndex + 1))

@@ -634,7 +634,7 @@ NxRec:
         Try
             ' Validation is skipped when Close is the active control, so the form can be closed
             ' with an empty or invalid number.
-            If Me.ActiveControl.Name = "cmdExit" Then Exit Sub
+            If Me.ActiveControl?.Name = "cmdExit" Then Exit Sub
 
             If Len(Trim(TxtVou.Text)) = 0 Then e.Cancel = True : Exit Sub
             ' LastVou is the next free number set on GotFocus, so numbers beyond it are refused. 0
@@ -1073,7 +1073,7 @@ NxRec:
 
             ' The panel closes either after Escape or when focus moves to another control. Its
             ' picks are stored against the line number and account held in Lblslno.
-            If Esc Or ActiveControl.Name <> "ColGrid" Then
+            If Esc Or ActiveControl?.Name <> "ColGrid" Then
 
                 If CheckColtotal() Then
                     Fill_BillBack(Val(Lblslno.Text), Trim(Lblslno.Tag), Val(LblCabank.Tag))

@@ -75,7 +75,7 @@ Partial Public Class JOBBILL
     End Sub
 
     Private Sub TxtCashPaid_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtCashPaid.Validating
-        If Me.ActiveControl.Name = "CmbCurrency" Then
+        If Me.ActiveControl?.Name = "CmbCurrency" Then
             Exit Sub
         End If
 
@@ -108,7 +108,7 @@ Partial Public Class JOBBILL
         If BtnCancel.Focused Or btnexit.Focused Or BtnCopy.Focused Or CmbBtyp.Focused Or BtnHeaderClose.Focused Then Exit Sub
         ' Cashier branches may leave the customer code blank.
         If Len(Trim(TxtCrCode.Text)) = 0 And (BRdata.Brcashier = 1) Then Exit Sub
-        If Me.ActiveControl.Name = "BtnPayexit" Then Exit Sub
+        If Me.ActiveControl?.Name = "BtnPayexit" Then Exit Sub
         ' For type 1 the code is a branch. It must not be this branch. It is swapped for that
         ' branch's account code. BRdata is then reloaded for this branch, because later code reads
         ' BRdata as the current branch.
@@ -429,7 +429,7 @@ Partial Public Class JOBBILL
     End Sub
 
     Private Sub TxtLno_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtLno.Validating
-        If Me.ActiveControl.Name = "BtnCancelClose" Or GrpCancel.Visible = False Then Exit Sub
+        If Me.ActiveControl?.Name = "BtnCancelClose" Or GrpCancel.Visible = False Then Exit Sub
         Try
 
             Billdata.Billno = Trim(TxtLno.Text)

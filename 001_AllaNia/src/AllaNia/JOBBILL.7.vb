@@ -125,7 +125,7 @@ Partial Public Class JOBBILL
         End If
         ' Skips the lookup when the user is leaving through the exit button or the panel is
         ' hidden, so a failed lookup cannot trap focus.
-        If Me.ActiveControl.Name = "BtnCopyExit" Or GrpCopy.Visible = False Then
+        If Me.ActiveControl?.Name = "BtnCopyExit" Or GrpCopy.Visible = False Then
             Exit Sub
         End If
         Billdata.Billno = Trim(TxtCno.Text)

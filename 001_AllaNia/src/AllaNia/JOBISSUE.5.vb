@@ -321,7 +321,7 @@ Partial Public Class JOBISSUE
     End Sub
 
     Private Sub TxtCashPaid_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtCashPaid.Validating
-        If Me.ActiveControl.Name = "CmbCurrency" Then
+        If Me.ActiveControl?.Name = "CmbCurrency" Then
         End If
 
     End Sub
@@ -338,7 +338,7 @@ Partial Public Class JOBISSUE
         If btnexit.Focused Or BtnHeaderClose.Focused Then Exit Sub
         ' A blank customer code is allowed only when the branch cashier flag is 1.
         If Len(Trim(TxtCrCode.Text)) = 0 And BRdata.Brcashier = 1 Then Exit Sub
-        If Me.ActiveControl.Name = "BtnPayexit" Then Exit Sub
+        If Me.ActiveControl?.Name = "BtnPayexit" Then Exit Sub
         CusdataFn.GetAcmas(TxtCrCode.Text, Cusdata, DbService1)
 
         If Cusdata.AcExists Then
@@ -555,7 +555,7 @@ Partial Public Class JOBISSUE
     Private Sub TxtLno_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtLno.Validating
         ' Validation runs only while the cancel panel is open and not when its close button is
         ' being pressed.
-        If Me.ActiveControl.Name = "BtnCancelClose" Or GrpCancel.Visible = False Then Exit Sub
+        If Me.ActiveControl?.Name = "BtnCancelClose" Or GrpCancel.Visible = False Then Exit Sub
         Try
             Billdata.Billno = Trim(TxtLno.Text)
             ' The bill type is the combo position plus one, so the order of the combo items must

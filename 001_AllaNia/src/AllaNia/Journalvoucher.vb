@@ -1061,7 +1061,7 @@ NextBill:   Next
             If ColGrid.Tag = "Y" Then Exit Sub
             ' Bills are written back either after Escape or when focus leaves the grid for another
             ' control.
-            If Esc = True Or Not (Me.ActiveControl.Name = "ColGrid") Then
+            If Esc = True Or Not (Me.ActiveControl?.Name = "ColGrid") Then
                 If CheckColtotal() = True Then
                     Fill_BillBack(Val(Lblslno.Text), Trim(Lblslno.Tag), Val(TxtNar.Tag))
                     FraCol.Visible = False : Framain.Enabled = True : Frasave.Enabled = True

@@ -197,7 +197,7 @@ Public Class Nonmov
     Private Sub TxtBranch_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtBranch.Validating
         ' Moving to the Close button skips the branch check, so the form can be left with a bad
         ' code.
-        If Me.ActiveControl.Name = "cmdExit" Then Exit Sub
+        If Me.ActiveControl?.Name = "cmdExit" Then Exit Sub
         BrdataFn.GetBrmas(TxtBranch.Text, Brdata, DbService1)
         If Brdata.BrExists <> True Then
             e.Cancel = True

@@ -503,7 +503,7 @@ Gstep:
 
     Private Sub TxtCode_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtCode.Validating
         ' Moving to the date or branch box skips the check, so those can be set before a code.
-        If Me.ActiveControl.Name = "MskDtf" Or Me.ActiveControl.Name = "MskDtt" Or Me.ActiveControl.Name = "txtBc" Then
+        If Me.ActiveControl?.Name = "MskDtf" Or Me.ActiveControl?.Name = "MskDtt" Or Me.ActiveControl?.Name = "txtBc" Then
             Exit Sub
         End If
         ' An empty code is allowed and means all customers.

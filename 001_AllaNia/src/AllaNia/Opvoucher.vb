@@ -1031,7 +1031,7 @@ Skp:
 
             ' Both Escape and clicking away from the grid end here. The bill rows are written back
             ' only on this path, so Esc must be set before focus leaves the grid.
-            If Esc Or Not Me.ActiveControl.Name = "ColGrid" Then
+            If Esc Or Not Me.ActiveControl?.Name = "ColGrid" Then
 
                 If CheckColtotal() Then
 

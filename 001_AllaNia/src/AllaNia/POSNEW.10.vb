@@ -251,7 +251,7 @@ Partial Public Class POSNEW
         If Me.CmbCtyp.Focused Then Exit Sub
         ' Leaving to the exit button, or with the copy panel hidden, skips the lookup so the panel
         ' can close.
-        If Me.ActiveControl.Name = "BtnCopyExit" Or GrpCopy.Visible = False Then Exit Sub
+        If Me.ActiveControl?.Name = "BtnCopyExit" Or GrpCopy.Visible = False Then Exit Sub
         ' Keypad buttons take focus while being pressed, so validation is skipped here. Otherwise
         ' a partly entered bill number would be looked up.
         If Me.CmdOk.Focused Or Me.CmdPoint.Focused Or Me.Cmd0.Focused Or Me.Cmd00.Focused Or Me.cmd1.Focused Or Me.Cmd2.Focused Or Me.Cmd3.Focused Or Me.cmd4.Focused Or Me.Cmd5.Focused Or Me.Cmd6.Focused Or Me.Cmd7.Focused Or Me.cmd8.Focused Or Me.cmd9.Focused Or Me.CmdClear.Focused Then Exit Sub
@@ -274,7 +274,7 @@ Partial Public Class POSNEW
         ' Moving to these buttons skips the check, so the screen can be left without a valid
         ' customer.
         If BtnCancel.Focused = True Or BtnCopy.Focused = True Or BtnUpdate.Focused = True Then Exit Sub
-        If ActiveControl.Name = "BtnPayexit" Then Exit Sub
+        If ActiveControl?.Name = "BtnPayexit" Then Exit Sub
         CusdataFn.GetAcmas(TxtCrCode.Text, Cusdata, Srv)
         If Cusdata.AcExists = True Then
             ' The account must exist, have type "1" and unit type CA, BA or SD, the same set the
@@ -320,7 +320,7 @@ Partial Public Class POSNEW
     Private Sub TxtLno_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtLno.Validating
         ' Skips the lookup when focus is moving to the close button or the panel is hidden, so the
         ' user can always leave.
-        If Me.ActiveControl.Name = "BtnCancelClose" Or GrpCancel.Visible = False Then Return
+        If Me.ActiveControl?.Name = "BtnCancelClose" Or GrpCancel.Visible = False Then Return
         Try
             Billdata.Billno = Trim(TxtLno.Text)
             ' Str puts a leading space before positive numbers, so Trim is needed. Bill type is

@@ -51,7 +51,7 @@ Partial Public Class POSNEW
     End If
 
     ' Clicking close must not start the lookup or show "No pending" again.
-    If Me.ActiveControl.Name = "CmdCloseHd" Then Exit Sub
+    If Me.ActiveControl?.Name = "CmdCloseHd" Then Exit Sub
 
     ' Results are read from Billdata after this call.
     BilldataFn.GetHdBalance(Trim(TxtHdBillno.Text), m_LogedinUser, Billdata)
@@ -248,7 +248,7 @@ Partial Public Class POSNEW
     Calc_PayTotalHd()
   End Sub
   Private Sub TxtCashPaidHd_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles TxtCashPaidHd.Validating
-    If Me.ActiveControl.Name = "CmbCurrency" Then Exit Sub
+    If Me.ActiveControl?.Name = "CmbCurrency" Then Exit Sub
   End Sub
   Private Sub CmdPrintHd_Click(sender As System.Object, e As System.EventArgs) Handles CmdPrintHd.Click
 

@@ -141,7 +141,7 @@ Partial Public Class POSOLD
         If Me.CmbCtyp.Focused Then Exit Sub
         ' Leaving to the exit button, or with the copy panel hidden, skips the lookup so the panel
         ' can close.
-        If Me.ActiveControl.Name = "BtnCopyExit" Or GrpCopy.Visible = False Then Exit Sub
+        If Me.ActiveControl?.Name = "BtnCopyExit" Or GrpCopy.Visible = False Then Exit Sub
         ' Keypad buttons take focus while being pressed, so validation is skipped here. Otherwise
         ' a partly entered bill number would be looked up.
         If Me.CmdOk.Focused Or Me.CmdPoint.Focused Or Me.Cmd0.Focused Or Me.Cmd00.Focused Or Me.cmd1.Focused Or Me.Cmd2.Focused Or Me.Cmd3.Focused Or Me.cmd4.Focused Or Me.Cmd5.Focused Or Me.Cmd6.Focused Or Me.Cmd7.Focused Or Me.cmd8.Focused Or Me.cmd9.Focused Or Me.CmdClear.Focused Then Exit Sub
@@ -436,7 +436,7 @@ Partial Public Class POSOLD
     Private Sub TxtHdBillno_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
         If Me.CmdOk.Focused Or Me.CmdPoint.Focused Or Me.Cmd0.Focused Or Me.Cmd00.Focused Or Me.cmd1.Focused Or Me.Cmd2.Focused Or Me.Cmd3.Focused Or Me.cmd4.Focused Or Me.Cmd5.Focused Or Me.Cmd6.Focused Or Me.Cmd7.Focused Or Me.cmd8.Focused Or Me.cmd9.Focused Or Me.CmdClear.Focused Then Exit Sub
         ' Closing the panel must not trigger the balance lookup.
-        If Me.ActiveControl.Name = "CmdCloseHd" Then Exit Sub
+        If Me.ActiveControl?.Name = "CmdCloseHd" Then Exit Sub
         BilldataFn.GetHdBalance(Trim(TxtHdBillno.Text), m_LogedinUser, Billdata)
         ' No bill, or a zero balance, shows a message and closes the panel.
         If Not Billdata.BillExists Then

@@ -31,7 +31,7 @@ Partial Public Class POSOLD
         Calc_PayTotalHd()
     End Sub
     Private Sub TxtCashPaidHd_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs)
-        If Me.ActiveControl.Name = "CmbCurrency" Then Exit Sub
+        If Me.ActiveControl?.Name = "CmbCurrency" Then Exit Sub
     End Sub
 
     Private Sub CmdPrintHd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)

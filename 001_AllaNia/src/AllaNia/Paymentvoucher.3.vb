@@ -100,7 +100,7 @@ Partial Public Class Paymentvoucher
         Try
             If ColGrid.Tag = "Y" Then Exit Sub
             ' Work happens only after Escape or once focus has moved to another control.
-            If Esc = True Or Me.ActiveControl.Name <> "ColGrid" Then
+            If Esc = True Or Me.ActiveControl?.Name <> "ColGrid" Then
                 If CheckColtotal() Then
                     Fill_BillBack(Val(Lblslno.Text), Trim(Lblslno.Tag), Val(LblCabank.Tag))
                     FraCol.Visible = False : Framain.Enabled = True : Frasave.Enabled = True

@@ -178,7 +178,7 @@ Partial Public Class Purchase
         On Error Resume Next
         ' Moving focus to the add button or the close button skips validation, so a new group can
         ' be added or the panel closed while this field is blank or unknown.
-        If Me.ActiveControl.Name = "BtnAddGm" Or Me.ActiveControl.Name = "BtnSclose" Then Exit Sub
+        If Me.ActiveControl?.Name = "BtnAddGm" Or Me.ActiveControl?.Name = "BtnSclose" Then Exit Sub
         ' A blank or unknown code keeps focus in the field.
         If Len(Trim(txtgeneric.Text)) = 0 Then e.Cancel = True : Exit Sub
         GendataFn.GetGenMas(Trim(txtgeneric.Text), Gendata)
@@ -207,7 +207,7 @@ Partial Public Class Purchase
 
     Private Sub txtcategory_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtcategory.Validating
         On Error Resume Next
-        If Me.ActiveControl.Name = "BtnAddsg" Or Me.ActiveControl.Name = "BtnSclose" Then Exit Sub
+        If Me.ActiveControl?.Name = "BtnAddsg" Or Me.ActiveControl?.Name = "BtnSclose" Then Exit Sub
         If Len(Trim(txtcategory.Text)) = 0 Then e.Cancel = True : Exit Sub
         ProcatDataFn.GetProCatMas(Trim(txtcategory.Text), ProcatData)
 
@@ -235,7 +235,7 @@ Partial Public Class Purchase
 
     Private Sub txtcompany_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtcompany.Validating
         On Error Resume Next
-        If Me.ActiveControl.Name = "BtnAddcom" Or Me.ActiveControl.Name = "BtnSclose" Then Exit Sub
+        If Me.ActiveControl?.Name = "BtnAddcom" Or Me.ActiveControl?.Name = "BtnSclose" Then Exit Sub
         If Len(Trim(txtcompany.Text)) = 0 Then e.Cancel = True : Exit Sub
         ComdataFn.GetComMas(Trim(txtcompany.Text), Comdata)
 

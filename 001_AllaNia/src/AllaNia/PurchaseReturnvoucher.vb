@@ -1157,7 +1157,7 @@ NextBill:
         Try
             If ColGrid.Tag = "Y" Then Exit Sub
             ' Saves when Escape was pressed or focus has left the grid.
-            If Esc = True Or Not Me.ActiveControl.Name = "ColGrid" Then
+            If Esc = True Or Not Me.ActiveControl?.Name = "ColGrid" Then
                 If CheckColtotal() = True Then
                     Fill_BillBack(Val(Lblslno.Text), Trim(Lblslno.Tag), Val(LblCabank.Tag))
                     FraCol.Visible = False

@@ -362,7 +362,7 @@ Partial Public Class QUOTE
         End If
     End Sub
     Private Sub TxtCashPaid_Validating(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Txtcancbrcod.Validating
-        If Me.ActiveControl.Name = "CmbCurrency" Then Exit Sub
+        If Me.ActiveControl?.Name = "CmbCurrency" Then Exit Sub
     End Sub
 
     Private Sub TxtCrCode_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TxtCrCode.KeyDown

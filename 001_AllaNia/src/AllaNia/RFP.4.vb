@@ -75,7 +75,7 @@ Partial Public Class RFP
     End Sub
     Private Sub TxtCashPaid_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles Txtcancbrcod.Validating
 
-        If Me.ActiveControl.Name = "CmbCurrency" Then
+        If Me.ActiveControl?.Name = "CmbCurrency" Then
         End If
     End Sub
 

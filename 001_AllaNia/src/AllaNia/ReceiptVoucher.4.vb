@@ -171,7 +171,7 @@ Exit_Sub:
             If ColGrid.Tag = "Y" Then GoTo Exit_Sub
             ' The panel closes only after Escape or when focus has really moved to another
             ' control.
-            If Esc Or Not Me.ActiveControl.Name = "ColGrid" Then
+            If Esc Or Not Me.ActiveControl?.Name = "ColGrid" Then
                 If CheckColtotal() Then
                     Call Fill_BillBack(Val(Lblslno.Text), Trim(Lblslno.Tag), Val(LblCabank.Tag))
                     FraCol.Visible = False

@@ -488,7 +488,7 @@ Public Class SalesReturnvoucher
             If ColGrid.Tag = "Y" Then Exit Sub
             ' This runs when Escape was pressed in the grid or focus moved to another control.
             ' Either way the adjustments are written back for the serial set by Get_Bills.
-            If Esc = True Or Me.ActiveControl.Name <> "ColGrid" Then
+            If Esc = True Or Me.ActiveControl?.Name <> "ColGrid" Then
                 If CheckColtotal() Then
                     Fill_BillBack(Val(Lblslno.Text), Trim(Lblslno.Tag), Val(TxtNar.Tag))
                     FraCol.Visible = False

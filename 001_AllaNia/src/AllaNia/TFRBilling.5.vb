@@ -461,7 +461,7 @@ code:
             Dim Dt As New DataTable
             ' Moving to any of these controls skips validation, so buttons and the grid can be
             ' reached while the code box is empty or invalid.
-            If AltCash.Visible = True Or ActiveControl.Name = "BtnHd" Or ActiveControl.Name = "TxtSrpaycardno" Or ActiveControl.Name = "CmdSrpay" Or ActiveControl.Name = "CmdSrpay" Or ActiveControl.Name = "TxtCrCode" Or ActiveControl.Name = "CmdCust" Or ActiveControl.Name = "BtnUpdate" Or ActiveControl.Name = "Btnsave" Or ActiveControl.Name = "BtnCancel" Or ActiveControl.Name = "BtnCopy" Or ActiveControl.Name = "DgvItem" Or ActiveControl.Name = "BtnPrint" Or ActiveControl.Name = "BtnWeight" Or AltCash.Visible = True Then
+            If AltCash.Visible = True Or ActiveControl?.Name = "BtnHd" Or ActiveControl?.Name = "TxtSrpaycardno" Or ActiveControl?.Name = "CmdSrpay" Or ActiveControl?.Name = "CmdSrpay" Or ActiveControl?.Name = "TxtCrCode" Or ActiveControl?.Name = "CmdCust" Or ActiveControl?.Name = "BtnUpdate" Or ActiveControl?.Name = "Btnsave" Or ActiveControl?.Name = "BtnCancel" Or ActiveControl?.Name = "BtnCopy" Or ActiveControl?.Name = "DgvItem" Or ActiveControl?.Name = "BtnPrint" Or ActiveControl?.Name = "BtnWeight" Or AltCash.Visible = True Then
                 Exit Sub
             End If
 

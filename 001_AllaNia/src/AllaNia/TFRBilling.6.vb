@@ -314,7 +314,7 @@ Partial Public Class TFRBilling
         Calc_PayTotal()
     End Sub
     Private Sub TxtCashPaid_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles TxtCashPaid.Validating
-        If ActiveControl.Name = "CmbCurrency" Then Exit Sub
+        If ActiveControl?.Name = "CmbCurrency" Then Exit Sub
     End Sub
     Private Sub TxtCrCode_KeyDown(sender As Object, e As KeyEventArgs) Handles TxtCrCode.KeyDown
         If e.KeyCode = Keys.F3 Then
@@ -325,7 +325,7 @@ Partial Public Class TFRBilling
         ' Moving to these buttons skips the check, so the screen can be left without a valid
         ' customer.
         If BtnCancel.Focused = True Or btnexit.Focused = True Or BtnCopy.Focused = True Or BtnUpdate.Focused = True Then Exit Sub
-        If ActiveControl.Name = "BtnPayexit" Then Exit Sub
+        If ActiveControl?.Name = "BtnPayexit" Then Exit Sub
         CusdataFn.GetAcmas(TxtCrCode.Text, Cusdata, DbService1)
         If Cusdata.AcExists = True Then
             ' The account must exist, have type "1" and unit type CA, BA or SD, the same set the

@@ -124,7 +124,7 @@ Partial Public Class TFRBilling
     Private Sub TxtLno_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
         ' Skips the lookup when focus is moving to the close button or the panel is hidden, so the
         ' user can always leave.
-        If Me.ActiveControl.Name = "BtnCancelClose" Or GrpCancel.Visible = False Then Return
+        If Me.ActiveControl?.Name = "BtnCancelClose" Or GrpCancel.Visible = False Then Return
         Try
             Billdata.Billno = Trim(TxtLno.Text)
             ' Str puts a leading space before positive numbers, so Trim is needed. Bill type is
@@ -468,7 +468,7 @@ LOOP_LEVEL1:
     Private Sub TxtCno_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
         If CmbCtyp.Focused Then Exit Sub
         ' Same exit rule as the cancel panel. Focus is held until the bill exists.
-        If Me.ActiveControl.Name = "BtnCopyExit" Or GrpCopy.Visible = False Then Exit Sub
+        If Me.ActiveControl?.Name = "BtnCopyExit" Or GrpCopy.Visible = False Then Exit Sub
         Billdata.Billno = Trim(TxtCno.Text)
         Billdata.Billtype = Trim(Str(CmbCtyp.SelectedIndex + 1))
         BilldataFn.GetTFRBillHead(Billdata, TxtCopybranch.Text)

@@ -80,7 +80,7 @@ Partial Public Class TFRBilling
     Private Sub TxtHdBillno_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
         ' Skip the lookup when focus is going to the close button, so closing does not raise "No
         ' pending".
-        If ActiveControl.Name = "CmdCloseHd" Then Exit Sub
+        If ActiveControl?.Name = "CmdCloseHd" Then Exit Sub
         BilldataFn.GetHdBalance(Trim(TxtHdBillno.Text), m_LogedinUser, Billdata)
         If Billdata.BillExists = False Then
             MsgBox("No pending")
@@ -234,7 +234,7 @@ Partial Public Class TFRBilling
     End Sub
 
     Private Sub TxtCashPaidHd_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
-        If ActiveControl.Name = "CmbCurrency" Then Exit Sub
+        If ActiveControl?.Name = "CmbCurrency" Then Exit Sub
 
     End Sub
 

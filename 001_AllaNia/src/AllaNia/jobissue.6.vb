@@ -262,7 +262,7 @@ Partial Public Class JOBISSUE
         If CmbCtyp.Focused = True Then Exit Sub
         ' Skips the lookup when leaving by the copy exit button or when the copy group is hidden.
         ' Otherwise focus stays until an existing bill is found.
-        If Me.ActiveControl.Name = "BtnCopyExit" Or GrpCopy.Visible = False Then Exit Sub
+        If Me.ActiveControl?.Name = "BtnCopyExit" Or GrpCopy.Visible = False Then Exit Sub
         Billdata.Billno = Trim$(TxtCno.Text)
         ' The bill type is stored as text, being the 1-based index of CmbCtyp.
         Billdata.Billtype = Trim$(Str(CmbCtyp.SelectedIndex + 1))
