@@ -2763,7 +2763,7 @@ Partial Class DCtoInv
         Me.Controls.Add(Me.Label26)
         Me.Controls.Add(Me.CmbBtyp)
         Me.Controls.Add(Me.FraSub)
-        Me.Controls.Add(Me.BtnNotes)
+        Me.PanelMain.Controls.Add(Me.BtnNotes)
         Me.Controls.Add(Me.TxtIdisamt)
         Me.Controls.Add(Me.TxtMob)
         Me.Controls.Add(Me.Label35)
