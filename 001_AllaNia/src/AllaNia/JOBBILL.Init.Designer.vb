@@ -2525,7 +2525,7 @@ Partial Class JOBBILL
         Me.Controls.Add(Me.FraSub)
         Me.Controls.Add(Me.TxtIdisamt)
         Me.Controls.Add(Me.TxtMob)
-        Me.PanelMain.Controls.Add(Me.ChkIss)
+        Me.Controls.Add(Me.ChkIss)
         Me.Name = "JOBBILL"
         Me.Text = "JOBBILL"
         CType(Me.DgStock, System.ComponentModel.ISupportInitialize).EndInit()
