@@ -88,8 +88,8 @@ Public Class SalesJobTests
                    q.TxtCrCode.Text = "C001"
                    Screens.Validate(q, "TxtCrCode_Validating")
                    T2.Cell(q.KtFlex1, 1, 1, "S2QT")
+                   Assert.StartsWith("ITEM S2QT", q.KtFlex1.TextMatrix(1, 2))
                    T2.Cell(q.KtFlex1, 1, 3, "4")
-                   T2.Call_(q, "Calc_Total")
                    Assert.Equal(60.0, Val(q.LblNet.Text))
                    Ui.CloseModalForms = True
                    Try

@@ -27,13 +27,15 @@ Public Class VoucherJobTests
                    Call_(f, "Txtvou_GotFocus", f.Txtvou, EventArgs.Empty)
                    Dim vn = Val(f.Txtvou.Text)
                    Cell(f.KtFlex1, 1, 1, "S001")
-                   Cell(f.KtFlex1, 1, 5, "310")
+                   Assert.StartsWith("BETA SUPPLIERS", f.KtFlex1.get_TextMatrix(1, 2))
+                   Cell(f.KtFlex1, 1, 5, "500")
+                   Assert.Equal("500.00", f.LblTotal.Text.Trim())
                    f.TxtNar.Text = "V2 PAYMENT"
                    f.CmdSave.PerformClick()
                    Dim t = Lines("03", vn)
                    Assert.Equal(2, t.Rows.Count)
-                   Posted(t, 0, "CASH", "2", 310)
-                   Posted(t, 1, "S001", "1", 310)
+                   Posted(t, 0, "CASH", "2", 500)
+                   Posted(t, 1, "S001", "1", 500)
                    f.Close()
                End Sub)
     End Sub

@@ -69,7 +69,9 @@ Public Class VoucherTests
                    Call_(f, "Txtvou_GotFocus", f.Txtvou, EventArgs.Empty)
                    Dim vn = Val(f.Txtvou.Text)
                    Cell(f.KtFlex1, 1, 1, "C001")
+                   Assert.StartsWith("ALPHA STORES", f.KtFlex1.get_TextMatrix(1, 2))
                    Cell(f.KtFlex1, 1, 5, "700")
+                   Assert.Equal("700.00", f.LblTotal.Text.Trim())
                    f.TxtNar.Text = "T2 RECEIPT"
                    f.CmdSave.PerformClick()
                    Dim led = Q("select le_cod, le_tc, le_amt, le_acid from ledger where le_vtyp='01' and le_vn=" & vn & " order by le_tc, le_cod")
