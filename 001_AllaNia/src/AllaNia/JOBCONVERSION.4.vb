@@ -225,7 +225,7 @@ Partial Public Class JOBCONVERSION
                 KtFlex1.set_TextMatrix(KtFlex1.Row, 1, TxtPc.Text)
                 KtFlex1.Refresh()
                 KtFlex1.set_TextMatrix(KtFlex1.Row, 2, ProData.CPM_NM)
-                If Trim(RnullS(KtFlex1.get_TextMatrix(CInt(KtFlex1.Row), 1))) = Trim(RnullS(KtFlex1.get_TextMatrix(CInt(KtFlex1.Row), 7))) Then
+                If Trim(RnullS(KtFlex1.get_TextMatrix(CInt(KtFlex1.Row), 1))) <> Trim(RnullS(KtFlex1.get_TextMatrix(CInt(KtFlex1.Row), 7))) Then
                     KtFlex1.set_TextMatrix(KtFlex1.Row, 4, TransformN(rnull(ProData.CPM_PRT), 12, 2, True, ""))
                     KtFlex1.set_TextMatrix(KtFlex1.Row, 6, CStr(ProData.CPM_ID))
                 End If

@@ -171,14 +171,14 @@ Partial Public Class RFP
     Private Sub Packdisplay()
         Dim dttable As New DataTable, DrRow() As DataRow
         Dttable = New DataTable
-        Call ProDataFn.GetProMas(Trim(m_qPro), ProData)
+        Call ProDataFn.GetProMas(Trim(TxtPc.Text), ProData)
 
         ' An item with no alternate pack sizes writes its base unit and unit name straight into
         ' the row and recalculates totals, and no pack grid is shown.
         If ProData.CPM_EXIST = True Then
             If ProData.CPM_Q1 = 0 And ProData.CPM_Q2 = 0 Then
-                KtFlex1.TextMatrix(m_qRow, 4) = ProData.CPM_UN
-                KtFlex1.TextMatrix(m_qRow, 26) = ProData.CPM_UNP
+                KtFlex1.TextMatrix(KtFlex1.Row, 4) = ProData.CPM_UN
+                KtFlex1.TextMatrix(KtFlex1.Row, 26) = ProData.CPM_UNP
                 Calc_Total()
             End If
         End If
@@ -517,9 +517,9 @@ Partial Public Class RFP
         End If
         ' Stock that splits into no whole pack leaves the message empty, which is shown as NIL.
         If Len(Trim(strStockMsg)) = 0 Then strStockMsg = "NIL"
-        ' The pack-wise stock text goes into column 25 of the current row m_qRow. For example, it
+        ' The pack-wise stock text goes into column 25 of the current row. For example, it
         ' reads "2 BOX(12) - ".
-        KtFlex1.TextMatrix(m_qRow, 25) = strStockMsg
+        KtFlex1.TextMatrix(KtFlex1.Row, 25) = strStockMsg
 
     End Sub
 

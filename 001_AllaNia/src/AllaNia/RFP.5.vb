@@ -46,6 +46,10 @@ Partial Public Class RFP
 
         Next
 
+        For Each C As String In New String() {"Description", "qty", "Amount", "OM_ID", "oe_pmcod", "om_name", "om_pmcod", "om_amt", "om_qty", "om_dis", "om_typ", "oe_qty", "oe_srt"}
+            If Not OfferDt3.Columns.Contains(C) Then OfferDt3.Columns.Add(New DataColumn(C, GetType(String)))
+        Next
+
         For Each roc As System.Data.DataRow In OfferDt2.Rows
             offerdes = ""
             offertitle = ""
