@@ -100,6 +100,81 @@ Public Class JobWorkTests
     End Function
 
     <Fact>
+    Public Sub Job_inward_shows_the_product_typed_into_its_grid_and_totals_the_line()
+        Ui.Run(Sub()
+                   Dim m = T2.Admin()
+                   Product("JW2SILV", "PARTY SILVER", 0)
+                   Exec("update promas set pm_inv = 3, pm_prt = 25 where pm_cod = 'JW2SILV'")
+                   m.JobInwardToolStripMenuItem.PerformClick()
+                   Dim f = m.MdiChildren.OfType(Of JOBINWARD)().Last()
+                   f.txtSupCode.Text = "C001"
+                   f.txtBillNo.Text = "JW2-IN"
+                   T2.Cell(f.KtFlex1, 1, 1, "JW2SILV")
+                   Assert.Equal("PARTY SILVER", f.KtFlex1.get_TextMatrix(1, 2))
+                   T2.Cell(f.KtFlex1, 1, 3, "4")
+                   Assert.Equal("100.00", f.LblTot.Text.Trim())
+                   CloseAll()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Job_issue_shows_the_product_typed_into_its_grid_and_totals_the_line()
+        Ui.Run(Sub()
+                   Dim m = T2.Admin()
+                   Product("JW2MAT", "FRAME WOOD", 20, 10)
+                   m.JobIssueToolStripMenuItem.PerformClick()
+                   Dim f = m.MdiChildren.OfType(Of JOBISSUE)().Last()
+                   f.TxtCrCode.Text = "C001"
+                   T2.Cell(f.KtFlex1, 1, 1, "JW2MAT")
+                   Assert.StartsWith("FRAME WOOD", f.KtFlex1.get_TextMatrix(1, 2))
+                   T2.Cell(f.KtFlex1, 1, 3, "3")
+                   Assert.Equal(60.0, Val(f.LblNet.Text))
+                   CloseAll()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Rental_issue_and_return_show_the_product_typed_into_their_grids_and_total_the_line()
+        Ui.Run(Sub()
+                   Dim m = T2.Admin()
+                   Van("JW2CHAIR", 6)
+                   m.RentalIssueToolStripMenuItem.PerformClick()
+                   Dim f = m.MdiChildren.OfType(Of RentIssue)().Last()
+                   T2.Cell(f.KtFlex1, 1, 1, "JW2CHAIR")
+                   Assert.Equal("SOAP JW2CHAIR", f.KtFlex1.get_TextMatrix(1, 2))
+                   T2.Cell(f.KtFlex1, 1, 3, "2")
+                   T2.Cell(f.KtFlex1, 1, 5, "500")
+                   Assert.Equal(1000.0, Val(f.Lbltot.Text))
+                   CloseAll()
+                   m.RentalReturnToolStripMenuItem.PerformClick()
+                   Dim r = m.MdiChildren.OfType(Of RentReturn)().Last()
+                   T2.Cell(r.KtFlex1, 1, 1, "JW2CHAIR")
+                   Assert.Equal("SOAP JW2CHAIR", r.KtFlex1.get_TextMatrix(1, 2))
+                   T2.Cell(r.KtFlex1, 1, 3, "2")
+                   T2.Cell(r.KtFlex1, 1, 5, "300")
+                   Assert.Equal(600.0, Val(r.Lbltot.Text))
+                   CloseAll()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Job_bill_shows_the_product_typed_into_its_grid_and_totals_the_line()
+        Ui.Run(Sub()
+                   Dim m = T2.Admin()
+                   Product("JW2PAINT", "WALL PAINT", 30, 10)
+                   m.JobBillingToolStripMenuItem.PerformClick()
+                   Dim b = m.MdiChildren.OfType(Of JOBBILL)().Last()
+                   b.TxtRc.Text = "R01"
+                   b.TxtCrCode.Text = "C001"
+                   T2.Cell(b.KtFlex1, 1, 1, "JW2PAINT")
+                   Assert.StartsWith("WALL PAINT", b.KtFlex1.get_TextMatrix(1, 2))
+                   T2.Cell(b.KtFlex1, 1, 3, "2")
+                   Assert.Equal(60.0, Val(b.LblNet.Text))
+                   CloseAll()
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub Job_outward_gives_back_the_job_stock_picked_in_its_stock_grid()
         Ui.Run(Sub()
                    Dim m = T2.Admin()
@@ -142,7 +217,7 @@ Public Class JobWorkTests
                    Dim m = T2.Admin()
                    Product("JW2BAR", "PARTY BAR", 0)
                    Product("JW2RING", "RING", 0)
-                   Exec("update promas set pm_inv = 3 where pm_cod = 'JW2BAR'")
+                   Exec("update promas set pm_inv = 3 where pm_cod in ('JW2BAR', 'JW2RING')")
                    Dim stid = JobInward("JW2BAR", 20)
                    m.ProductionToolStripMenuItem.PerformClick()
                    Dim f = m.MdiChildren.OfType(Of JOBCONVERSION)().Last()
@@ -152,13 +227,12 @@ Public Class JobWorkTests
                    Assert.False(Validate(f, "TxtFromCode_Validating"))
                    f.KtFlex1.Focus()
                    Application.DoEvents()
-                   f.KtFlex1.set_TextMatrix(1, 1, "JW2RING")
-                   f.KtFlex1.set_TextMatrix(1, 2, "RING")
-                   f.KtFlex1.set_TextMatrix(1, 6, Q("select pm_id from promas where pm_cod = 'JW2RING'").Rows(0)(0).ToString())
-                   f.KtFlex1.set_TextMatrix(1, 8, "1")
+                   T2.Cell(f.KtFlex1, 1, 1, "JW2RING")
+                   Assert.Equal("RING", f.KtFlex1.get_TextMatrix(1, 2))
+                   T2.Cell(f.KtFlex1, 1, 8, "1")
+                   ' The quantity opens the stock grid on the party's bar.
                    T2.Cell(f.KtFlex1, 1, 3, "5")
-                   ' The quantity opens the stock grid on the party's bar, as the grid's validation does.
-                   Handler(f, "KtFlex1_KtValidate", f.KtFlex1, EventArgs.Empty)
+                   Assert.Equal(5.0, Val(f.LblQty.Text))
                    Dim row = f.DgStock.Rows.Cast(Of DataGridViewRow)().First(Function(r) CLng(Val(r.Cells("ST_ID").Value)) = stid)
                    f.DgStock.CurrentCell = row.Cells("ST_VN")
                    Handler(f, "DgStock_KeyDown", f.DgStock, New KeyEventArgs(Keys.Enter))

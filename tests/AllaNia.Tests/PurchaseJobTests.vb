@@ -36,6 +36,26 @@ Public Class PurchaseJobTests
     End Function
 
     <Fact>
+    Public Sub A_GRN_line_typed_into_the_grid_shows_the_product_and_the_total()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Seed()
+                   Dim Srv As New DBService.DBService With {.Url = m_URL}
+                   Dim s = "insert into promas (pm_cod, pm_nm, pm_un, pm_prt, pm_srt, pm_mrp, pm_puaccod, pm_ig, pm_sg, pm_cc) select 'PS2P9', 'PS2 TOWEL', 1, 8, 10, 12, 'PS2PUR', 'PS2G', 'PS2S', 'PS2C' where not exists (select 1 from promas where pm_cod = 'PS2P9')"
+                   Assert.True(Srv.fbUPDAquery(m_Constring, s, "", ""), s)
+                   Dim f = OpenFrom(Of Purchase)(m.GRNEntryToolStripMenuItem)
+                   f.txtSupCode.Focus()
+                   f.txtSupCode.Text = "PS2SUP"
+                   f.txtBillNo.Text = "PS2-T1"
+                   Cell(f.KtFlex1, 1, 1, "PS2P9")
+                   Assert.StartsWith("PS2 TOWEL", f.KtFlex1.get_TextMatrix(1, 2))
+                   Cell(f.KtFlex1, 1, 4, "5")
+                   Assert.Equal(40.0, Val(f.LblNet.Text))
+                   CloseAll()
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub A_saved_GRN_entry_loads_back_by_its_voucher_number()
         Ui.Run(Sub()
                    Dim m = Admin()
@@ -103,13 +123,9 @@ Public Class PurchaseJobTests
         Dim f = OpenFrom(Of PurchaseReturn)(m.PurchaseReturnToolStripMenuItem)
         f.txtSupCode.Text = "PS2SUP"
         Validate(f, "txtSupCode_Validating")
-        f.KtFlex1.Row = 1
-        f.KtFlex1.Col = 1
-        f.KtFlex1.set_TextMatrix(1, 1, "PS2P2")
-        Call_(f, "KtFlex1_KtValidate", f, EventArgs.Empty)
-        f.KtFlex1.Col = 3
-        f.KtFlex1.set_TextMatrix(1, 3, CStr(qty))
-        Call_(f, "KtFlex1_KtValidate", f, EventArgs.Empty)
+        Cell(f.KtFlex1, 1, 1, "PS2P2")
+        Assert.StartsWith("PS2 SHAMPOO", f.KtFlex1.get_TextMatrix(1, 2))
+        Cell(f.KtFlex1, 1, 3, CStr(qty))
         If pick Then
             f.DgStock.CurrentCell = f.DgStock.Rows(0).Cells("ST_BN")
             Call_(f, "DgStock_KeyDown", f.DgStock, New KeyEventArgs(Keys.Return))
@@ -170,13 +186,10 @@ Public Class PurchaseJobTests
                    Seed()
                    Dim f = OpenFrom(Of RFP)(m.ReToolStripMenuItem)
                    f.TxtRc.Text = "R01"
-                   f.KtFlex1.Row = 1
-                   f.KtFlex1.Col = 1
-                   f.KtFlex1.set_TextMatrix(1, 1, "PS2P1")
-                   Call_(f, "KtFlex1_KtValidate", f, EventArgs.Empty)
-                   f.KtFlex1.Col = 3
-                   f.KtFlex1.set_TextMatrix(1, 3, "4")
-                   Call_(f, "KtFlex1_KtValidate", f, EventArgs.Empty)
+                   Cell(f.KtFlex1, 1, 1, "PS2P1")
+                   Assert.StartsWith("PS2 SOAP", f.KtFlex1.get_TextMatrix(1, 2))
+                   Cell(f.KtFlex1, 1, 3, "4")
+                   Assert.Equal(40.0, Val(f.LblNet.Text))
                    f.BtnPrint.PerformClick()
                    Dim sup = f.ListCom.Items.Cast(Of ListViewItem)().First(Function(i) i.SubItems(1).Text = "PS2SUP")
                    sup.Checked = True

@@ -276,6 +276,21 @@ Public Class SalesJobTests
     End Sub
 
     <Fact>
+    Public Sub DC_to_invoice_shows_the_product_typed_into_its_grid_and_totals_the_line()
+        Ui.Run(Sub()
+                   Dim m = T2.Admin()
+                   Product("S2DJ", 11, 20)
+                   Dim f = Screens.OpenFrom(Of DCtoInv)(m.DCToInvoiceToolStripMenuItem)
+                   f.TxtCrCode.Text = "C001"
+                   T2.Cell(f.KtFlex1, 1, 1, "S2DJ")
+                   Assert.StartsWith("ITEM S2DJ", f.KtFlex1.TextMatrix(1, 2))
+                   T2.Cell(f.KtFlex1, 1, 3, "3")
+                   Assert.Equal(33.0, Val(f.LblNet.Text))
+                   Close()
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub A_delivery_note_is_invoiced_through_DC_to_invoice()
         Ui.Run(Sub()
                    Dim m = T2.Admin()

@@ -82,6 +82,12 @@ Public Class VoucherJobTests
                    Ui.Until(Function() c.KtFlex1.get_TextMatrix(1, 1) = "CASH", 10)
                    Assert.Equal(vn, Val(c.Txtvou.Text))
                    Assert.Equal("V2CB", c.TxtCode.Text.Trim())
+                   ' A line typed under it: the account's name comes back and the total takes the amount.
+                   Cell(c.KtFlex1, 2, 1, "BANK1")
+                   Assert.StartsWith("CITY BANK", c.KtFlex1.get_TextMatrix(2, 2))
+                   Cell(c.KtFlex1, 2, 3, "HO")
+                   Cell(c.KtFlex1, 2, 5, "30")
+                   Assert.Equal(250.0, Val(c.LblTotal.Text))
                    c.Close()
                End Sub)
     End Sub

@@ -40,8 +40,9 @@ Partial Public Class JOBBILL
                 KtFlex1.Refresh()
                 KtFlex1.TextMatrix(KtFlex1.Row, 2) = ProData.CPM_NM & " " & ProData.CPM_BARCODE
                 KtFlex1.TextMatrix(KtFlex1.Row, 23) = ProData.CPM_ID
-                '###### RETRIVE LAST BILLED PRICE IF PRODUCT IS SAME AS IT IS IN LAST BILLED######
-                If Trim(Module1.RnullS(KtFlex1.TextMatrix(KtFlex1.Row, 1))) = Trim(Module1.RnullS(KtFlex1.TextMatrix(KtFlex1.Row, 18))) Then
+                ' Column 18 holds the code last loaded on this row. Rates, pack and tax are loaded only
+                ' when the code changes, so validating the same code again keeps edited values.
+                If Trim(Module1.RnullS(KtFlex1.TextMatrix(KtFlex1.Row, 1))) <> Trim(Module1.RnullS(KtFlex1.TextMatrix(KtFlex1.Row, 18))) Then
                     '#### FOR CONSIDERING SPECIAL PRICE FIRST########
                     If ProData.Conprice <> 0 Then
                         KtFlex1.TextMatrix(KtFlex1.Row, 6) = Trim(TransformN(ProData.Conprice, 10, Module1.m_IDecpos, True, ""))
