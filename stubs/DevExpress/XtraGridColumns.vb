@@ -72,7 +72,8 @@ Namespace DevExpress.XtraGrid.Columns
                 Return m_Visible
             End Get
             Set(value As Boolean)
-                If value AndAlso Not m_Visible AndAlso m_VisibleIndex < 0 AndAlso View IsNot Nothing Then
+                If Not value AndAlso m_Visible Then LeaveVisibleOrder()
+                If value AndAlso Not m_Visible AndAlso m_VisibleIndex < 0 AndAlso m_GroupIndex < 0 AndAlso View IsNot Nothing Then
                     m_VisibleIndex = View.Columns.NextVisibleIndex()
                 End If
                 m_Visible = value
@@ -86,11 +87,22 @@ Namespace DevExpress.XtraGrid.Columns
                 Return m_VisibleIndex
             End Get
             Set(value As Integer)
+                If value < 0 AndAlso m_Visible Then LeaveVisibleOrder()
                 m_VisibleIndex = value
                 m_Visible = value >= 0
                 Changed()
             End Set
         End Property
+
+        ''' <summary>A column that is hidden or grouped leaves the visible order: the visible columns after it move up one.</summary>
+        Private Sub LeaveVisibleOrder()
+            If View IsNot Nothing AndAlso m_VisibleIndex >= 0 Then
+                For Each c In View.Columns
+                    If c.m_VisibleIndex > m_VisibleIndex Then c.m_VisibleIndex -= 1
+                Next
+            End If
+            m_VisibleIndex = -1
+        End Sub
 
         Public Property Width As Integer
             Get
@@ -113,6 +125,9 @@ Namespace DevExpress.XtraGrid.Columns
                 Return m_GroupIndex
             End Get
             Set(value As Integer)
+                ' A grouped column shows in the group rows, not among the columns: it leaves the visible order, and comes back at its end.
+                If value >= 0 AndAlso m_GroupIndex < 0 AndAlso m_Visible Then LeaveVisibleOrder()
+                If value < 0 AndAlso m_GroupIndex >= 0 AndAlso m_Visible AndAlso View IsNot Nothing Then m_VisibleIndex = View.Columns.NextVisibleIndex()
                 m_GroupIndex = value
                 Changed()
             End Set
@@ -187,7 +202,7 @@ Namespace DevExpress.XtraGrid.Columns
 
         Friend Function Add(column As GridColumn) As GridColumn
             column.View = m_View
-            If column.Visible AndAlso column.VisibleIndex < 0 Then column.VisibleIndex = NextVisibleIndex()
+            If column.Visible AndAlso column.VisibleIndex < 0 AndAlso column.GroupIndex < 0 Then column.VisibleIndex = NextVisibleIndex()
             m_Items.Add(column)
             m_View?.LayoutChanged()
             Return column

@@ -43,7 +43,8 @@ Public Class MasterTests
                        Dim before = Ui.Messages.Count
                        f.CmdSave.PerformClick()
                        Ui.Until(Function() Ui.Messages.Count > before)
-                       Assert.Equal(m_MsgCannotSave, Ui.LastMessage())
+                       ' The message text that the login sets (M_Transalator).
+                       Assert.Equal("Invalid entry. Cannot Save", Ui.LastMessage())
                        Assert.Equal(0, Rows("select rm_cod from repmas where rm_cod = 'T14X'").Count)
                    Finally
                        CloseAll()
@@ -380,6 +381,55 @@ Public Class MasterTests
                    Finally
                        CloseAll()
                    End Try
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub The_search_of_Profit_Centre_picks_a_row_from_the_search_and_hands_the_windows_back()
+        Ui.Run(Sub()
+                   Dim m = Ui.Login("ADMIN", "admin")
+                   Try
+                       Dim f = OpenFrom(Of ProfitCentre)(m.Profit_Centre)
+                       Dim picked As String = Nothing
+                       Dim pick As New System.Windows.Forms.Timer With {.Interval = 200}
+                       AddHandler pick.Tick, Sub()
+                                                 Dim s = Ui.Open(Of Search_FrmNew)()
+                                                 If s Is Nothing OrElse Not s.Visible OrElse s.DgvSearch.RowCount = 0 Then Return
+                                                 pick.Stop()
+                                                 picked = Trim(CStr(s.DgvSearch.GetRowCellValue(0, "PR_COD")))
+                                                 ' Enter on the list, as the message loop hands the key to the focused grid.
+                                                 s.DgvSearch.Focus()
+                                                 Dim grid = s.GridControl1.Controls.OfType(Of DataGridView)().First()
+                                                 Dim key = Message.Create(grid.Handle, &H100, New IntPtr(Keys.Enter), IntPtr.Zero)
+                                                 If Not grid.PreProcessMessage(key) Then grid.WindowTarget.OnMessage(key)
+                                             End Sub
+                       pick.Start()
+                       f.BtnSrch.PerformClick()
+                       Ui.Until(Function() picked IsNot Nothing AndAlso Ui.Open(Of Search_FrmNew)() Is Nothing, 20)
+                       Application.DoEvents()
+                       Assert.Equal(picked, f.TxtCode.Text.Trim())
+                       Assert.True(f.Enabled)
+                       Assert.True(m.Enabled)
+                   Finally
+                       CloseAll()
+                   End Try
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub A_master_closed_by_its_title_bar_X_leaves_the_main_window_answering()
+        Ui.Run(Sub()
+                   Dim m = Ui.Login("ADMIN", "admin")
+                   Dim f = OpenFrom(Of ProfitCentre)(m.Profit_Centre)
+                   ' Mono draws an MDI child's title bar itself; its X calls Close.
+                   f.Close()
+                   Application.DoEvents()
+                   Assert.True(m.Enabled)
+                   Assert.DoesNotContain(f, m.MdiChildren)
+                   Dim again = OpenFrom(Of ProfitCentre)(m.Profit_Centre)
+                   Assert.NotSame(f, again)
+                   Assert.True(again.Visible)
+                   again.Close()
                End Sub)
     End Sub
 End Class
