@@ -121,14 +121,15 @@ Public Class JobWorkTests
     Public Sub Job_issue_shows_the_product_typed_into_its_grid_and_totals_the_line()
         Ui.Run(Sub()
                    Dim m = T2.Admin()
-                   Product("JW2MAT", "FRAME WOOD", 20, 10)
+                   Product("JW2NAIL", "IRON NAIL", 20, 10)
                    m.JobIssueToolStripMenuItem.PerformClick()
                    Dim f = m.MdiChildren.OfType(Of JOBISSUE)().Last()
                    f.TxtCrCode.Text = "C001"
-                   T2.Cell(f.KtFlex1, 1, 1, "JW2MAT")
-                   Assert.StartsWith("FRAME WOOD", f.KtFlex1.get_TextMatrix(1, 2))
+                   T2.Cell(f.KtFlex1, 1, 1, "JW2NAIL")
+                   Assert.StartsWith("IRON NAIL", f.KtFlex1.get_TextMatrix(1, 2))
                    T2.Cell(f.KtFlex1, 1, 3, "3")
-                   Assert.Equal(60.0, Val(f.LblNet.Text))
+                   ' The job is charged the material at its stock's cost (5).
+                   Assert.Equal(15.0, Val(f.LblNet.Text))
                    CloseAll()
                End Sub)
     End Sub

@@ -443,7 +443,7 @@ Partial Public Class RentReturn
         drag = False
     End Sub
 
-    Private Sub KtFlex1_RowColChange(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles KtFlex1.RowColChange
+    Private Sub KtFlex1_RowColChange(ByVal sender As System.Object, ByVal e As System.EventArgs)
 
 
         ' The cursor is held in column 1 until that row has a code.
