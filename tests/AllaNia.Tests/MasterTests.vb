@@ -14,6 +14,7 @@ Public Class MasterTests
                        f.TxtShort.Text = "TR"
                        f.TxtPassword.Text = "rp14"
                        f.CmdSave.PerformClick()
+                       Assert.Equal("", f.TxtCode.Text)
                        Dim r = Rows("select rm_nm, rm_sf, rm_password from repmas where rm_cod = 'T14R'")
                        Assert.Equal(1, r.Count)
                        Assert.Equal("TR", Trim(r(0)("rm_sf")))
@@ -399,9 +400,7 @@ Public Class MasterTests
                                                  picked = Trim(CStr(s.DgvSearch.GetRowCellValue(0, "PR_COD")))
                                                  ' Enter on the list, as the message loop hands the key to the focused grid.
                                                  s.DgvSearch.Focus()
-                                                 Dim grid = s.GridControl1.Controls.OfType(Of DataGridView)().First()
-                                                 Dim key = Message.Create(grid.Handle, &H100, New IntPtr(Keys.Enter), IntPtr.Zero)
-                                                 If Not grid.PreProcessMessage(key) Then grid.WindowTarget.OnMessage(key)
+                                                 Key(s.GridControl1.Controls.OfType(Of DataGridView)().First(), Keys.Enter)
                                              End Sub
                        pick.Start()
                        f.BtnSrch.PerformClick()

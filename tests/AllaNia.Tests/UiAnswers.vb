@@ -62,6 +62,24 @@ Public Module Screens
         Application.DoEvents()
     End Sub
 
+    ''' <summary>Types text into a grid cell as a user does: the cell is made current, its editing box
+    ''' gets the text and the grid commits the edit (EndEdit, as Enter does), raising its own events.</summary>
+    Public Sub TypeCell(g As DataGridView, row As Integer, col As String, text As String)
+        g.CurrentCell = g.Rows(row).Cells(col)
+        g.BeginEdit(True)
+        g.EditingControl.Text = text
+        g.EndEdit()
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>Presses key k in control c as the message loop hands a key to the focused control:
+    ''' first its pre-processing (dialog keys), then its window procedure.</summary>
+    Public Sub Key(c As Control, k As Keys)
+        Dim m = Message.Create(c.Handle, &H100, New IntPtr(k), IntPtr.Zero)
+        If Not c.PreProcessMessage(m) Then c.WindowTarget.OnMessage(m)
+        Application.DoEvents()
+    End Sub
+
     ''' <summary>Closes every screen the test opened, so the next test starts from the login.</summary>
     Public Sub CloseAll()
         For Each f In Application.OpenForms.OfType(Of Form)().Where(Function(x) x.GetType().Namespace = "allaNia" AndAlso TypeOf x IsNot allaNia.Mainform).ToList()

@@ -49,6 +49,8 @@ Public Class RTCont
         For Each dr As DataRow In Dt.Rows
             RateDt.Rows.Add(RnullS(dr("RT_PC")), RnullS(dr("RT_PN")), rnull(dr("RT_SRT")), rnull(dr("RT_RATE")))
         Next
+        ' Under Mono the grid's own new row loses what is typed into it, so the table keeps a blank last row instead.
+        RateDt.Rows.Add() : RateDt.DefaultView.AllowNew = False
         DgvRate.DataSource = RateDt
         DgvRate.EnableHeadersVisualStyles = False
         DgvRate.ColumnHeadersDefaultCellStyle.BackColor = Color.SteelBlue
@@ -92,6 +94,11 @@ Public Class RTCont
         LoadGrid(Ds.Tables(0))
     End Sub
 
+    ''' <summary>Typing into the blank last row gives the grid the next blank row.</summary>
+    Private Sub DgvRate_CellBeginEdit(ByVal sender As Object, ByVal e As DataGridViewCellCancelEventArgs) Handles DgvRate.CellBeginEdit
+        If e.RowIndex = RateDt.Rows.Count - 1 Then RateDt.Rows.Add()
+    End Sub
+
     ''' <summary>A typed item code (or barcode) becomes the product's code, name and sale rate.</summary>
     Private Sub DgvRate_CellEndEdit(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles DgvRate.CellEndEdit
         If DgvRate.Columns(e.ColumnIndex).Name <> "RT_PC" Then Exit Sub
@@ -110,7 +117,7 @@ Public Class RTCont
 
     Private Sub BtnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSave.Click
         If Len(Trim(LblName.Text)) = 0 Then TxtCode.Focus() : Exit Sub
-        DgvRate.EndEdit()
+        DgvRate.EndEdit() : BindingContext(RateDt).EndCurrentEdit()
         ' Every row carries the contract's dates.
         RateDt.Columns.Add(New DataColumn("RT_DTF", GetType(String)))
         RateDt.Columns.Add(New DataColumn("RT_DTT", GetType(String)))
