@@ -381,10 +381,12 @@ Namespace AxProject1
             End If
         End Sub
 
+        ' The view takes the focus before the editor is hidden: a focused control that is hidden
+        ' passes the focus (under Mono) to the form's first box, whose Validating and GotFocus
+        ' handlers would run on every commit.
         Private Sub CloseEditor()
             Dim hadFocus As Boolean = Editor.Focused
             m_Editing = False
-            Editor.Visible = False
             If hadFocus Then
                 m_Moving = True
                 Try
@@ -393,6 +395,7 @@ Namespace AxProject1
                     m_Moving = False
                 End Try
             End If
+            Editor.Visible = False
         End Sub
 
         ''' <summary>

@@ -19,36 +19,25 @@ Friend Module T2
     End Function
 
     ''' <summary>Types text into cell (row, col) of a KtFlex grid and presses Enter, as a user does:
-    ''' the grid takes the focus and the cursor goes to the cell (as a click does), a row not there yet
+    ''' the grid's view takes the focus and the cursor goes to the cell (as a click does), a row not there yet
     ''' is reached by Enter from the last cell, the cell's editor takes the text, and Enter goes through
     ''' the editor's own key handling, which commits the edit (KtValidate) and moves on (RowColChange).
     ''' Only the handlers the form joins to the grid's events run.</summary>
     Sub Cell(grid As AxProject1.AxKtFlex, row As Integer, col As Integer, text As String)
-        grid.Focus()
+        Dim view = grid.Controls.OfType(Of DataGridView)().First()
+        If Not grid.ContainsFocus Then view.Focus()
         For i = 1 To 10
             If grid.Rows > row Then Exit For
             grid.Row = grid.Rows - 1
             grid.Col = grid.Cols - 1
-            Enter(grid)
+            Key(view, Keys.Enter)
         Next
         grid.Row = row
         grid.Col = col
         grid.Edit = True
-        Editor(grid).Text = text
-        Enter(grid)
-    End Sub
-
-    ''' <summary>The grid's cell editor (its text box).</summary>
-    Function Editor(grid As AxProject1.AxKtFlex) As TextBox
-        Return grid.Controls.OfType(Of TextBox)().First()
-    End Function
-
-    ''' <summary>Enter pressed on the grid: the key message goes through the key processing of the
-    ''' part that has the focus (the open editor, else the view), as the message loop hands it on.</summary>
-    Sub Enter(grid As AxProject1.AxKtFlex)
-        Dim c As Control = If(grid.Edit, Editor(grid), grid.Controls.OfType(Of DataGridView)().First())
-        Dim m = Message.Create(c.Handle, &H100, New IntPtr(Keys.Enter), IntPtr.Zero)
-        c.PreProcessMessage(m)
+        Dim editor = grid.Controls.OfType(Of TextBox)().First()
+        editor.Text = text
+        Key(editor, Keys.Enter)
     End Sub
 
     ''' <summary>Rows of a select run by the stand-in through the program's client.</summary>
