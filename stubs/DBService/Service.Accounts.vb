@@ -95,5 +95,12 @@ Partial Public Class DBService
             Return False
         End Try
     End Function
+
+    ''' <summary>The account whose address has that phone (mobile) number, with its address; an empty table when there is none.</summary>
+    Public Function fvGetAcMOBILE(ByVal sConnStr As String, ByVal sCode As String) As DataSet
+        Return GetDataSet(sConnStr, "select " & AcmasColumns & " from acmas join acaddress on ad_acid = ac_id where ad_ph = @mob and @mob <> '' order by ac_id limit 1",
+            "mob", Trim(sCode))
+    End Function
+
 End Class
 End Namespace

@@ -664,5 +664,19 @@ Partial Public Class DBService
         Return GetDataSet(sCons, "select cb_barcode as ""Barcode"", cb_pack as ""Packing"", cb_uom as ""UOM"", cb_rate as ""rate"", " &
             "cb_id as ""slno"", cb_wrt as ""Whrate"" from cbarcode where cb_pmcode = @code order by cb_id", "code", Trim(sCode))
     End Function
+
+    ''' <summary>Product Info's purchase tab: the value of product Pmcod received on the posted GRNs (rctdet), month by month (RD_YR, RD_MTH, RCTVAL).</summary>
+    Public Function fvGetProRct(ByVal Scon As String, ByVal Pmcod As String, ByVal wusr As String, ByVal wpwd As String) As DataSet
+        Return GetDataSet(Scon, "select extract(year from d.rd_dt)::int as ""RD_YR"", extract(month from d.rd_dt)::int as ""RD_MTH"", sum(coalesce(d.rd_tot, 0)) as ""RCTVAL"" " &
+            "from rctdet d join rcthead h on h.rh_id = d.rd_rhid where d.rd_pc = @code and coalesce(h.rh_flg, '') <> 'C' group by 1, 2 order by 1, 2", "code", Trim(Pmcod))
+    End Function
+
+    ''' <summary>Product Info's sales tab: the value of product Pmcod sold on the bills not cancelled (saldet), month by month (RD_YR, RD_MTH, RCTVAL).</summary>
+    Public Function fvGetProSal(ByVal Scon As String, ByVal Pmcod As String, ByVal wusr As String, ByVal wpwd As String) As DataSet
+        Return GetDataSet(Scon, "select extract(year from h.sh_dt)::int as ""RD_YR"", extract(month from h.sh_dt)::int as ""RD_MTH"", " &
+            "sum(coalesce(d.sd_amt, 0) - coalesce(d.sd_disamt, 0)) as ""RCTVAL"" from saldet d join salhead h on h.sh_id = d.sd_shid " &
+            "where d.sd_pc = @code and coalesce(h.sh_flg, '') <> 'C' group by 1, 2 order by 1, 2", "code", Trim(Pmcod))
+    End Function
+
 End Class
 End Namespace

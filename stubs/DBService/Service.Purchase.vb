@@ -1217,5 +1217,40 @@ Partial Public Class DBService
             "where h.rh_grn = @grn and h.rh_brcod = @br and h.rh_flg <> 'C' order by d.rd_sno", "grn", Trim(DVn), "br", Trim(Brcod))
     End Function
 #End Region
+
+    ' The bills another branch made out to this branch, by the account code of this branch (@ac): its
+    ' sales bills to that account (Type 1, salhead) and its branch transfers to this branch (Type 2,
+    ' tfrhead), not cancelled.
+    Private Const BranchBills As String = "select 1 as typ, h.sh_id, h.sh_no, h.sh_dt, h.sh_brcod, h.sh_amt from salhead h where h.sh_cucod = @ac and coalesce(h.sh_flg, '') <> 'C' " &
+        "union all select 2, h.sh_id, h.sh_no, h.sh_dt, h.sh_brcod, h.sh_amt from tfrhead h join brmas t on t.br_cod = h.sh_cucod " &
+        "where t.br_accod = @ac and coalesce(h.sh_flg, '') <> 'C'"
+
+    ''' <summary>
+    ''' The bills made out to this branch (BrAcCode, its account code) by another branch that no GRN has
+    ''' taken in yet (trh_importid, trh_importtype), for GRN Entry's Import list.
+    ''' </summary>
+    Public Function fvImportBillHEAD(ByVal sConnStr As String, ByVal BrAcCode As String) As DataSet
+        Return GetDataSet(sConnStr, "select b.br_nm as ""Branch"", i.sh_id, i.sh_no as ""BillNo"", i.sh_dt as ""Date"", i.sh_amt as ""Amount"", i.sh_brcod as ""Br_cod"", i.typ as ""Type"" " &
+            "from (" & BranchBills & ") i left join brmas b on b.br_cod = i.sh_brcod " &
+            "where not exists (select 1 from trcthead r where r.trh_importid = i.sh_id and r.trh_importtype = i.typ) order by i.sh_dt, i.sh_id",
+            "ac", Trim(BrAcCode))
+    End Function
+
+    Private Const BranchBillLine As String = "sd_shid, sd_slno, sd_pmid, sd_pc, sd_qty, sd_frq, sd_bun, sd_un, sd_uom, sd_bn, sd_exp, sd_srt, sd_mrp, sd_amt, sd_disper, sd_disamt, sd_stper, sd_taxamt, sd_cess, sd_cess2"
+
+    ''' <summary>
+    ''' The lines of bill Billno of branch Brcod, of type Typ (1 a sales bill, 2 a branch transfer) made out
+    ''' to this branch (BrAcCode), with their products and the sending branch's account (BR_ACCOD, the
+    ''' GRN's supplier), for GRN Entry's Import.
+    ''' </summary>
+    Public Function fvImportBill(ByVal sConnStr As String, ByVal Billno As String, ByVal Brcod As String, ByVal Typ As Integer, ByVal BrAcCode As String) As DataSet
+        Return GetDataSet(sConnStr, "select i.sh_id, i.sh_no, i.sh_dt, b.br_accod, d.sd_pc, d.sd_qty, d.sd_frq, d.sd_bun, d.sd_un, d.sd_uom, d.sd_bn, d.sd_exp, d.sd_srt, d.sd_mrp, " &
+            "d.sd_amt, d.sd_disper, d.sd_disamt, d.sd_stper, d.sd_taxamt, d.sd_cess, d.sd_cess2, p.pm_id, p.pm_nm, p.pm_barcode, p.pm_hsn " &
+            "from (" & BranchBills & ") i join (select 1 as typ, " & BranchBillLine & " from saldet union all select 2, " & BranchBillLine & " from tfrdet) d on d.sd_shid = i.sh_id and d.typ = i.typ " &
+            "left join brmas b on b.br_cod = i.sh_brcod left join promas p on p.pm_id = d.sd_pmid " &
+            "where i.sh_no = @no and i.sh_brcod = @br and i.typ = @typ order by d.sd_slno",
+            "ac", Trim(BrAcCode), "no", Trim(Billno), "br", Trim(Brcod), "typ", Typ)
+    End Function
+
 End Class
 End Namespace

@@ -537,5 +537,43 @@ Partial Public Class DBService
     End Function
 #End Region
 
+    ''' <summary>
+    ''' The stock ledger of product Code in branch Brcod ("" every branch) for the bill screens and
+    ''' Product Info: its stock at the end of Dt, then each movement from dtf to dtt in date order
+    ''' (Type, Particulars, BillDate, GrnNo) with its Receipt, Issue and running Balance in packs and
+    ''' its value (Rate, Amount), with the product's columns the screens' grids hide.
+    ''' </summary>
+    Public Function fvGetProdStockLEDGER(ByVal Scon As String, ByVal Dt As String, ByVal dtf As String, ByVal dtt As String, ByVal Code As String, ByVal Brcod As String, ByVal wusr As String, ByVal wpwd As String) As DataSet
+        Return GetDataSet(StockCon(Scon), "with " & StockMoves & ", " &
+            "p as (select pm_cod, pm_nm, pm_barcode, pm_uom, coalesce(pm_prt, 0) as prt, coalesce(nullif(pm_un, 0), 1) as un from promas where pm_cod = @code), " &
+            "op as (select coalesce((select sum(coalesce(st_qty, 0)) from stomas where st_cod = @code and (@bc = '' or st_brcod = @bc)), 0) - " &
+            "coalesce((select sum(rct + othrct - iss - othiss) from mv where cod = @code and dt >= @o), 0) as qty), " &
+            "l as (select 0 as id, @o - interval '1 day' as dt, 'Opening Stock' as typ, '' as vno, case when op.qty > 0 then op.qty else 0 end as rct, " &
+            "case when op.qty < 0 then -op.qty else 0 end as iss, 0::float8 as val from op " &
+            "union all select row_number() over (order by dt, vno), dt, typ, vno, rct + othrct, iss + othiss, issval from mv where cod = @code and dt >= @o and dt < @c) " &
+            "select l.id as ""HId"", l.typ as ""Type"", l.typ as ""Particulars"", l.dt as ""BillDate"", l.vno as ""GrnNo"", l.rct / p.un as ""Receipt"", l.iss / p.un as ""Issue"", " &
+            "sum(l.rct - l.iss) over (order by l.id) / p.un as ""Balance"", case when l.iss > 0 then l.val / l.iss * p.un else 0 end as ""Rate"", l.val as ""Amount"", " &
+            "p.prt as ""Cost"", p.pm_cod as ""ProdCode"", p.pm_nm as ""Product"", p.pm_barcode as ""Barcode"", '' as ""BatchNo"", null::timestamp as ""ExpDate"", " &
+            "p.un as ""Unit"", p.pm_uom as ""UOM"", '' as ""PreparedBy"", '' as ""DocUnit"", @bc as ""Branch"" from l cross join p order by l.id",
+            "code", Trim(Code), "bc", UCase(Trim(Brcod)), "o", StmDate(Dt).AddDays(1), "c", StmDate(dtt).AddDays(1))
+    End Function
+
+    ''' <summary>
+    ''' The sales of product Code from dtf to dtt in branch Brcod ("" every branch), to customer Cucod
+    ''' ("" every customer), bill by bill (Billing's Movement): the bill (GrnNo, BillDate, Particulars the
+    ''' customer), the quantity in packs, the rate and amount, the batch and its stock now.
+    ''' </summary>
+    Public Function fvGetProdSaleMovement(ByVal Scon As String, ByVal dtf As String, ByVal dtt As String, ByVal Code As String, ByVal Brcod As String, ByVal Cucod As String, ByVal wusr As String, ByVal wpwd As String) As DataSet
+        Return GetDataSet(StockCon(Scon), "select d.sd_id as ""HId"", 'Sales' as ""Type"", coalesce(nullif(h.sh_name, ''), h.sh_cucod) as ""Particulars"", h.sh_dt as ""BillDate"", " &
+            "h.sh_no as ""GrnNo"", d.sd_qty / coalesce(nullif(d.sd_bun, 0), 1) as ""Qty"", d.sd_srt / coalesce(nullif(d.sd_un, 0), 1) * coalesce(nullif(d.sd_bun, 0), 1) as ""Rate"", " &
+            "d.sd_amt as ""Amount"", d.sd_lcost as ""Cost"", b.br_nm as ""Branch"", h.sh_brcod as ""BranchCode"", d.sd_pc as ""ProdCode"", p.pm_nm as ""Product"", " &
+            "p.pm_barcode as ""Barcode"", d.sd_bn as ""BatchNo"", d.sd_exp as ""ExpDate"", d.sd_bun as ""Unit"", d.sd_uom as ""UOM"", h.sh_usr as ""PreparedBy"", '' as ""DocUnit"", " &
+            "s.st_qty / coalesce(nullif(p.pm_un, 0), 1) as ""Stock"" from saldet d join salhead h on h.sh_id = d.sd_shid left join promas p on p.pm_id = d.sd_pmid " &
+            "left join brmas b on b.br_cod = h.sh_brcod left join stomas s on s.st_id = d.sd_stid " &
+            "where d.sd_pc = @code and (@bc = '' or h.sh_brcod = @bc) and (@cu = '' or h.sh_cucod = @cu) and coalesce(h.sh_flg, '') <> 'C' " &
+            "and h.sh_dt >= @f and h.sh_dt < @t order by h.sh_dt, h.sh_id",
+            "code", Trim(Code), "bc", UCase(Trim(Brcod)), "cu", Trim(Cucod), "f", StmDate(dtf), "t", StmDate(dtt).AddDays(1))
+    End Function
+
 End Class
 End Namespace

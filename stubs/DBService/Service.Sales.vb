@@ -1,5 +1,5 @@
 ' Stand-in for the DBService web service: the web methods of the sales screens (POSNEW's counters,
-' favourites and voided lines; CounterOpen, CounterClose; Billing's sales bills and delivery notes, their prints and the bill cancel; DCReturn's delivery note returns; BillEdit's load and save of a bill).
+' favourites and voided lines; CounterOpen, CounterClose; Billing's sales bills and delivery notes, their prints and the bill cancel; DCReturn's delivery note returns; BillEdit's load and save of a bill; the order-number check, a customer's past rates, the quotation and sales return cancels, the payments made from a bill and the prints' QR images).
 Imports System.Globalization
 Imports System.Xml
 Imports Npgsql
@@ -650,7 +650,7 @@ Partial Public Class DBService
 
     ''' <summary>A saved quotation's lines with its head, for its print (QUOTE's View_Bill).</summary>
     Public Function fvRptQUOTE(ByVal sConnStr As String, ByVal Billno As String, ByVal Brcod As String, ByVal Typ As Integer, ByVal wusr As String, ByVal wpwd As String) As DataSet
-        Return GetDataSet(sConnStr, "select h.sh_no, h.sh_dt, h.sh_cucod, h.sh_name, h.sh_rc, h.sh_notes, h.sh_amt, h.sh_disamt, h.sh_tax, " &
+        Return GetDataSet(sConnStr, "select h.sh_id as qh_id, h.sh_dt as qh_dt, h.sh_no, h.sh_dt, h.sh_cucod, h.sh_name, h.sh_rc, h.sh_notes, h.sh_amt, h.sh_disamt, h.sh_tax, " &
             "d.sd_slno, d.sd_pc, d.sd_pn, d.sd_qty / coalesce(nullif(d.sd_bun, 0), 1) as sd_qty, d.sd_srt, d.sd_amt, d.sd_disamt, d.sd_stper, d.sd_taxamt, d.sd_rem2, d.sd_rem3 " &
             "from quothead h join quotdet d on d.sd_shid = h.sh_id where h.sh_no = @no and h.sh_brcod = @br order by d.sd_slno", "no", Trim(Billno), "br", Trim(Brcod))
     End Function
@@ -838,6 +838,103 @@ Partial Public Class DBService
             Ds.Tables.Add(T)
             Return Ds
         End Using
+    End Function
+
+    ''' <summary>The bill already made against customer order number sBillno in branch sBrcod (sh_billno), for the order-number box's warning.</summary>
+    Public Function CHECK_LPO(ByVal sCons As String, ByVal sBillno As String, ByVal sBrcod As String, ByVal wusr As String, ByVal wpwd As String) As DataSet
+        Return GetDataSet(sCons, "select sh_no as sh_billno, sh_dt from salhead where sh_ordno = @ord and sh_brcod = @br and coalesce(sh_flg, '') <> 'C' order by sh_id limit 1",
+            "ord", Trim(sBillno), "br", Trim(sBrcod))
+    End Function
+
+    ''' <summary>The rates product PMID was sold at to customer CUID, the latest first (the bill line's rate history).</summary>
+    Public Function fvGetCUSRATE(ByVal Scon As String, ByVal PMID As Double, ByVal CUID As Double, ByVal wusr As String, ByVal wpwd As String) As DataSet
+        Return GetDataSet(Scon, "select h.sh_brcod as ""SD_BRCOD"", h.sh_no as ""SD_NO"", h.sh_dt as ""SD_DT"", d.sd_srt / coalesce(nullif(d.sd_un, 0), 1) * coalesce(nullif(d.sd_bun, 0), 1) as ""SD_SRT"", " &
+            "d.sd_uom as ""SD_UOM"", d.sd_bun as ""SD_BUN"", d.sd_disper as ""SD_DISPER"" from saldet d join salhead h on h.sh_id = d.sd_shid " &
+            "where d.sd_pmid = @pm and h.sh_cuid = @cu and coalesce(h.sh_flg, '') <> 'C' order by h.sh_dt desc, h.sh_id desc",
+            "pm", CLng(PMID), "cu", CLng(CUID))
+    End Function
+
+    ''' <summary>
+    ''' Cancels quotation sBillno (id DSalid) of branch sBrcod that no bill has taken up: flagged 'C' and
+    ''' closed (sh_approvalflg 9), so it is neither edited nor pending. The answer is the message the screen shows.
+    ''' </summary>
+    Public Function fsCancelQUOTE(ByVal sCons As String, ByVal sBillno As String, ByVal sTyp As String, ByVal sBrcod As String, ByVal SUser As String, ByVal DSalid As Double, ByVal sBdt As String, ByVal wusr As String, ByVal wpwd As String) As String
+        Try
+            If Execute(sCons, "update quothead set sh_flg = 'C', sh_approvalflg = 9, sh_rem = trim(coalesce(sh_rem, '') || ' Cancelled by ' || @usr) where sh_id = @id and sh_no = @no and sh_brcod = @br " &
+                "and coalesce(sh_flg, '') <> 'C' and coalesce(sh_approvalflg, 0) = 0", "usr", SUser, "id", CLng(DSalid), "no", Trim(sBillno), "br", Trim(sBrcod)) = 0 Then Return "Quotation not found"
+            Return "Quotation Cancelled"
+        Catch ex As Exception
+            Console.Error.WriteLine("fsCancelQUOTE: " & ex.Message)
+            Return ex.Message
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' The head of sales return sBillno of branch sBrcod that is not cancelled (as fvGetBillHead); its
+    ''' sh_netamt is what is left to set against a bill or pay out: the return's net, less what bills
+    ''' took of it (sh_srno, sh_sramt) and what was paid out (billpay 'SR').
+    ''' </summary>
+    Public Function fvGetSretHead(ByVal sCons As String, ByVal sBillno As String, ByVal sType As String, ByVal sBrcod As String, ByVal Wusr As String, ByVal Wpwd As String) As DataSet
+        Return GetDataSet(sCons, "select r.sh_id, r.sh_no, r.sh_dt, r.sh_cucod as sh_crcode, r.sh_name as sh_cunm, r.sh_amt as sh_tot, r.sh_tax as sh_taxamt, " &
+            "coalesce(r.sh_amt, 0) - coalesce(r.sh_disamt, 0) + coalesce(r.sh_tax, 0) + coalesce(r.sh_cess, 0) + coalesce(r.sh_coi, 0) " &
+            "- coalesce((select sum(b.sh_sramt) from salhead b where b.sh_srno = r.sh_no and b.sh_brcod = r.sh_brcod and coalesce(b.sh_flg, '') <> 'C'), 0) " &
+            "- coalesce((select sum(p.bp_amt) from billpay p where p.bp_cod = 'SR' and p.bp_no = r.sh_no), 0) as sh_netamt " &
+            "from srethead r where r.sh_no = @no and r.sh_brcod = @br and coalesce(r.sh_flg, '') <> 'C'", "no", Trim(sBillno), "br", Trim(sBrcod))
+    End Function
+
+    ''' <summary>
+    ''' Cancels sales return sBillno (id DSalid) of branch sBrcod: it is flagged 'C', its stock leaves
+    ''' its stomas rows again and its sales return voucher ('07') is taken out. The answer is the
+    ''' message the screen shows.
+    ''' </summary>
+    Public Function fsCancelSalesReturn(ByVal sCons As String, ByVal sBillno As String, ByVal sTyp As String, ByVal sBrcod As String, ByVal SUser As String, ByVal DSalid As Double, ByVal sBdt As String, ByVal acbase As String, ByVal wusr As String, ByVal wpwd As String) As String
+        Try
+            Using Cn As NpgsqlConnection = Connect(sCons)
+                Using Tr As NpgsqlTransaction = Cn.BeginTransaction()
+                    Dim Id As Long = CLng(DSalid)
+                    If Run(Cn, "update srethead set sh_flg = 'C', sh_rem = trim(coalesce(sh_rem, '') || ' Cancelled by ' || @usr) " &
+                           "where sh_id = @id and sh_no = @no and sh_brcod = @br and coalesce(sh_flg, '') <> 'C'", "usr", SUser, "id", Id, "no", Trim(sBillno), "br", Trim(sBrcod)) = 0 Then
+                        Return "Sales Return not found"
+                    End If
+                    Run(Cn, "update stomas set st_qty = coalesce(st_qty, 0) - d.q from (select sd_stid, sum(coalesce(sd_qty, 0) + coalesce(sd_frq, 0)) as q from sretdet " &
+                        "where sd_shid = @id group by sd_stid) d where stomas.st_id = d.sd_stid", "id", Id)
+                    Run(Cn, "delete from ledger where le_vtyp = '07' and le_rn = @no and le_bc = @br", "no", Trim(sBillno), "br", Trim(sBrcod))
+                    Tr.Commit()
+                End Using
+            End Using
+            Return "Sales Return Cancelled"
+        Catch ex As Exception
+            Console.Error.WriteLine("fsCancelSalesReturn: " & ex.Message)
+            Return ex.Message
+        End Try
+    End Function
+
+    ''' <summary>The name last billed to mobile number sCode (mob_no, mob_nm), for a customer who has no account.</summary>
+    Public Function fvGET_MOBILE(ByVal sConnStr As String, ByVal sCode As String) As DataSet
+        Return GetDataSet(sConnStr, "select sh_mobile as mob_no, sh_name as mob_nm from salhead where sh_mobile = @mob and coalesce(sh_name, '') <> '' order by sh_id desc limit 1",
+            "mob", Trim(sCode))
+    End Function
+
+    ''' <summary>The head of a sales bill for POS's copy panel, as fvGetBillHead gives it.</summary>
+    Public Function fvGetBillHeadPOS(ByVal sCons As String, ByVal sBillno As String, ByVal sType As String, ByVal sBrcod As String) As DataSet
+        Return fvGetBillHead(sCons, sBillno, sType, sBrcod, "", "")
+    End Function
+
+    ''' <summary>
+    ''' Records a payment made from a bill's screen (billpay): CoD 'SR' pays out sales return nO, 'HD'
+    ''' is the payment of home-delivery bill nO. The answer is its reference number.
+    ''' </summary>
+    Public Function fbAddPayFROMBILL(ByVal nO As String, ByVal dt As String, ByVal AMT As Double, ByVal sCons As String, ByVal CoD As String, ByVal Usr As String, ByVal shift As Integer, ByVal couid As Double) As Double
+        Using Cn As NpgsqlConnection = Connect(sCons)
+            Return CDbl(Scalar(Cn, "insert into billpay (bp_no, bp_dt, bp_amt, bp_cod, bp_usr, bp_shift, bp_couid) values (@no, @dt, @amt, @cod, @usr, @shift, @cou) returning bp_id",
+                "no", Trim(nO), "dt", SalesDay(dt), "amt", AMT, "cod", Trim(CoD), "usr", Usr, "shift", shift, "cou", CLng(couid)))
+        End Using
+    End Function
+
+    ''' <summary>Keeps the QR image of a bill's print (qrimage, by its number), replacing an earlier one.</summary>
+    Public Function ADDQRIMAGE(ByVal sCons As String, ByVal IMG() As Byte, ByVal BILLNO As String) As String
+        Execute(sCons, "insert into qrimage (billno, img) values (@no, @img) on conflict (billno) do update set img = excluded.img", "no", Trim(BILLNO), "img", IMG)
+        Return "1"
     End Function
 
 End Class
