@@ -341,4 +341,99 @@ Public Class SalesJobTests
                    Close()
                End Sub)
     End Sub
+
+    ''' <summary>A bill of one code at 10 to C001 with the given order number, customer name and mobile, saved as Billing saves it.</summary>
+    Private Shared Function BillFor(code As String, orderno As String, name As String, mobile As String) As String
+        Dim b As New ClassBilling With {.Billtype = 0, .Brcod = "HO", .Crcode = "C001", .Cuname = name, .MobileNo = mobile, .Orderno = orderno, .Rc = "R01", .Tot = 10, .Netamt = 10, .BillDate = m_Date,
+                                        .Orddet = "<NewDataSet><Table><TRD_PC>" & code & "</TRD_PC><TRD_QTY>1</TRD_QTY><TRD_BUN>1</TRD_BUN><TRD_SRT>10</TRD_SRT></Table></NewDataSet>",
+                                        .Paydet = "", .Offerdet = "", .AddLessDet = ""}
+        Dim msg As String = ""
+        Call New ClassBillingFn().UpdateOFFERBill(b, msg)
+        Assert.True(b.Billno <> "", msg)
+        Return b.Billno
+    End Function
+
+    <Fact>
+    Public Sub A_quotation_is_cancelled_from_its_cancel_panel()
+        Ui.Run(Sub()
+                   Dim m = T2.Admin()
+                   Product("S2QC", 15, 10)
+                   Dim b As New ClassBilling With {.Brcod = "HO", .Crcode = "C001", .Rc = "R01", .Tot = 30, .Netamt = 30, .BillDate = m_Date,
+                                                   .Orddet = "<NewDataSet><Table><TRD_PC>S2QC</TRD_PC><TRD_QTY>2</TRD_QTY><TRD_BUN>1</TRD_BUN><TRD_SRT>15</TRD_SRT></Table></NewDataSet>", .AddLessDet = ""}
+                   Dim msg As String = ""
+                   Call New ClassBillingFn().UpdateQUOTE(b, msg)
+                   Assert.True(b.Billno <> "", msg)
+                   Dim q = Screens.OpenFrom(Of QUOTE)(m.QuotationToolStripMenuItem)
+                   q.BtnCancel.PerformClick()
+                   q.Txtcancbrcod.Text = "HO"
+                   q.TxtLno.Text = b.Billno
+                   Assert.False(Screens.Validate(q, "TxtLno_Validating"))
+                   q.txtUserID.Text = "ADMIN"
+                   Ui.AnswerYes = True
+                   Try
+                       q.BtnCancelOk.PerformClick()
+                   Finally
+                       Ui.AnswerYes = False
+                   End Try
+                   Assert.Equal("Quotation Cancelled", Ui.LastMessage())
+                   Assert.Equal("C", Screens.Scalar("select sh_flg from quothead where sh_no = '" & b.Billno & "' and sh_brcod = 'HO'"))
+                   Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub A_sales_return_is_cancelled_and_its_stock_leaves_again()
+        Ui.Run(Sub()
+                   Dim m = T2.Admin()
+                   Product("S2RC", 8, 20)
+                   Dim r As New ClassBilling With {.Billtype = 1, .Brcod = "HO", .Crcode = "C001", .Rc = "R01", .Tot = 16, .Netamt = 16, .BillDate = m_Date, .Refdt = Format(m_Date, "yyyy-MM-dd"),
+                                                   .Orddet = "<NewDataSet><Table><TRD_PC>S2RC</TRD_PC><TRD_QTY>2</TRD_QTY><TRD_BUN>1</TRD_BUN><TRD_SRT>8</TRD_SRT></Table></NewDataSet>"}
+                   Dim msg As String = ""
+                   Call New ClassBillingFn().UpdateSalesreturn(r, msg)
+                   Assert.True(r.Billno <> "", msg)
+                   Dim before = Stock("S2RC")
+                   Dim c = Screens.OpenFrom(Of CreditNote)(m.SalesReturnToolStripMenuItem)
+                   c.BtnCancel.PerformClick()
+                   c.Txtcancbrcod.Text = "HO"
+                   c.TxtLno.Text = r.Billno
+                   Assert.False(Screens.Validate(c, "TxtLno_Validating"))
+                   Assert.Equal(16.0, Val(c.LblCancelAmt.Text))
+                   c.txtUserID.Text = "ADMIN"
+                   Ui.AnswerYes = True
+                   Try
+                       c.BtnCancelOk.PerformClick()
+                   Finally
+                       Ui.AnswerYes = False
+                   End Try
+                   Assert.Equal("Sales Return Cancelled", Ui.LastMessage())
+                   Assert.Equal(before - 2, Stock("S2RC"))
+                   Assert.Equal("C", Screens.Scalar("select sh_flg from srethead where sh_no = '" & r.Billno & "' and sh_brcod = 'HO'"))
+                   Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Billing_warns_of_a_billed_order_number_and_finds_a_customer_by_mobile()
+        Ui.Run(Sub()
+                   Dim m = T2.Admin()
+                   Product("S2LP", 10, 20)
+                   Dim no = BillFor("S2LP", "S2ORD7", "S2 WALKIN", "5550172")
+                   Dim Srv As New DBService.DBService With {.Url = m_URL}
+                   Dim s = "update acaddress set ad_ph = '5550171' where ad_acid = (select ac_id from acmas where ac_cod = 'C001')"
+                   Assert.True(Srv.fbUPDAquery(m_Constring, s, "", ""), s)
+                   m.BillingToolStripMenuItem.PerformClick()
+                   Dim b = m.MdiChildren.OfType(Of Billing)().Last()
+                   b.txtorderno.Text = "S2ORD7"
+                   Screens.Validate(b, "txtorderno_Validating")
+                   Assert.Equal("This order is billed under invoice No. " & no, Ui.LastMessage())
+                   b.TxtMob.Text = "5550171"
+                   Screens.Validate(b, "TxtMob_Validating")
+                   Assert.Equal("C001", b.TxtCrCode.Text)
+                   b.TxtMob.Text = "5550172"
+                   Screens.Validate(b, "TxtMob_Validating")
+                   Assert.Equal("S2 WALKIN", b.LblCrcode.Text)
+                   Close()
+               End Sub)
+    End Sub
+
 End Class
