@@ -600,5 +600,11 @@ Partial Public Class DBService
             "where le_acid = @acid and (@brid = 0 or le_brid = @brid) and le_dt < @t + interval '1 day') b",
             "t", StmDate(ToDt), "acid", CLng(acid), "brid", CLng(Brid))
     End Function
+
+    ''' <summary>A customer's outstanding bills for Billing's Outstanding button (BillOut), as the account statements have them.</summary>
+    Public Function fvGetOUTBILLING(ByVal sConnStr As String, ByVal ToDt As String, ByVal Brcod As String, ByVal COD As String, ByVal ofrom As String) As DataSet
+        Return Outstanding(sConnStr, ToDt, Brcod, COD, ofrom, Receivable(COD), "", 0, "")
+    End Function
+
 End Class
 End Namespace

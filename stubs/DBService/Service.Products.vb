@@ -678,5 +678,94 @@ Partial Public Class DBService
             "where d.sd_pc = @code and coalesce(h.sh_flg, '') <> 'C' group by 1, 2 order by 1, 2", "code", Trim(Pmcod))
     End Function
 
+    ''' <summary>The code of the row of table Tb whose name column Nm is Name, else a new numeric code (one above the highest made of digits alone) for it.</summary>
+    Private Shared Function NewNamedCode(ByVal Cn As NpgsqlConnection, ByVal Tb As String, ByVal Cod As String, ByVal Nm As String, ByVal Name As String) As String
+        Dim Old As Object = Scalar(Cn, "select " & Cod & " from " & Tb & " where " & Nm & " = @nm order by " & Cod & " limit 1", "nm", Trim(Name))
+        If Old IsNot Nothing Then Return CStr(Old)
+        Return CStr(Scalar(Cn, "select (coalesce(max(" & Cod & "::text::numeric), 0) + 1)::text from " & Tb & " where " & Cod & " ~ '^[0-9]{1,18}$'"))
+    End Function
+
+    ''' <summary>GRN Entry's new group (a serialised ClassGeneric, by its name cge_nm): its code, the group of that name when there is one.</summary>
+    Public Function fbAddGenmasGrct(ByVal Ts As String, ByVal sCons As String, ByVal wusr As String, ByVal wpwd As String) As String
+        Dim Nm As String = New XmlData(Ts).Text("cge_nm")
+        If Nm = "" Then Return ""
+        Using Cn As NpgsqlConnection = Connect(sCons)
+            Dim Cod As String = NewNamedCode(Cn, "genmas", "ge_cod", "ge_nm", Nm)
+            Run(Cn, "insert into genmas (ge_cod, ge_nm) values (@cod, @nm) on conflict (ge_cod) do nothing", "cod", Cod, "nm", Nm)
+            Return Cod
+        End Using
+    End Function
+
+    ''' <summary>GRN Entry's new sub group (a serialised ClassProcat, by its name cCAT_nm): its code, the sub group of that name when there is one.</summary>
+    Public Function fbAddSGMASGrct(ByVal Ts As String, ByVal sCons As String, ByVal wusr As String, ByVal wpwd As String) As String
+        Dim Nm As String = New XmlData(Ts).Text("cCAT_nm")
+        If Nm = "" Then Return ""
+        Using Cn As NpgsqlConnection = Connect(sCons)
+            Dim Cod As String = NewNamedCode(Cn, "sgroup", "sg_cod", "sg_nm", Nm)
+            Run(Cn, "insert into sgroup (sg_cod, sg_nm) values (@cod, @nm) on conflict (sg_cod) do nothing", "cod", Cod, "nm", Nm)
+            Return Cod
+        End Using
+    End Function
+
+    ''' <summary>GRN Entry's new company (a serialised ClassCompany, by its name CCM_NM): its code, the company of that name when there is one.</summary>
+    Public Function fbAddCOMMASGrct(ByVal Ts As String, ByVal sCons As String, ByVal wusr As String, ByVal wpwd As String) As String
+        Dim Nm As String = New XmlData(Ts).Text("CCM_NM")
+        If Nm = "" Then Return ""
+        Using Cn As NpgsqlConnection = Connect(sCons)
+            Dim Cod As String = NewNamedCode(Cn, "commas", "cm_cod", "cm_nm", Nm)
+            Run(Cn, "insert into commas (cm_cod, cm_nm) values (@cod, @nm) on conflict (cm_cod) do nothing", "cod", Cod, "nm", Nm)
+            Return Cod
+        End Using
+    End Function
+
+    ''' <summary>
+    ''' GRN Entry's new product (a serialised ClassProduct): saved under the code typed (CPM_COD) when no
+    ''' product has it, else under the next numeric code, with its name, pack, group, sub group
+    ''' (CPM_CAT), company, department, barcode, rates and taxes. The answer is its code.
+    ''' </summary>
+    Public Function fbAddProMasGrct(ByVal Ts As String, ByVal sCons As String, ByVal wusr As String, ByVal wpwd As String) As String
+        Dim X As New XmlData(Ts)
+        Using Cn As NpgsqlConnection = Connect(sCons)
+            Dim Cod As String = X.Text("CPM_COD")
+            If Cod = "" OrElse Scalar(Cn, "select 1 from promas where pm_cod = @cod", "cod", Cod) IsNot Nothing Then Cod = fSGetNewpmcode(sCons, wusr, wpwd)
+            Run(Cn, "insert into promas (pm_cod, pm_nm, pm_pac, pm_ig, pm_sg, pm_cc, pm_dept, pm_barcode, pm_kgs, pm_prt, pm_srt, pm_mrp, pm_ptax, pm_tps, pm_un) " &
+                "values (@cod, @nm, @pac, @ig, @sg, @cc, @dept, @barcode, @kgs, @prt, @srt, @mrp, @ptax, @tps, 1)",
+                "cod", Cod, "nm", X.Text("CPM_NM"), "pac", X.Text("Cpm_Pac"), "ig", X.Text("CPM_IG"), "sg", X.Text("CPM_CAT"), "cc", X.Text("CPM_CC"),
+                "dept", X.Text("Cpm_Dept"), "barcode", X.Text("CPM_BARCODE"), "kgs", X.Num("CPM_WEIGHT"), "prt", X.Num("CPM_PRT"), "srt", X.Num("CPM_SRT"),
+                "mrp", X.Num("CPM_MRP"), "ptax", X.Num("Cpm_Ptax"), "tps", X.Num("Cpm_Tps"))
+            Return Cod
+        End Using
+    End Function
+
+    ''' <summary>
+    ''' Copies a product (a serialised ClassProduct, with the Product Master's CPM_ names) into another
+    ''' firm's year, given by its inventory catalog: its products are in that year's accounts catalog.
+    ''' </summary>
+    Public Function fbAddProMasCOMMON(ByVal Ts As String, ByVal sCons As String, ByVal SUBXS As String, ByVal wusr As String, ByVal wpwd As String) As Boolean
+        Dim Doc As New XmlDocument
+        Doc.LoadXml(Ts)
+        Return fbAddProMasXML("<DocumentElement>" & Doc.DocumentElement.OuterXml & "</DocumentElement>", StockCon(sCons), 0, "", wusr, wpwd) = "1"
+    End Function
+
+    ''' <summary>
+    ''' The database server and login of this service ("server|user|password"), with which a client
+    ''' reaches the company master of the firms linked in updmas: this stand-in's own PostgreSQL
+    ''' (ALLANIA_PGHOST, ALLANIA_PGUSER), whose login needs no password.
+    ''' </summary>
+    Public Function fsGetCs(ByVal Username As String, ByVal Pwd As String) As String
+        Dim Host As String = Environment.GetEnvironmentVariable("ALLANIA_PGHOST")
+        Dim User As String = Environment.GetEnvironmentVariable("ALLANIA_PGUSER")
+        Return If(String.IsNullOrEmpty(Host), "127.0.0.1", Host) & "|" & If(String.IsNullOrEmpty(User), "allania", User) & "|"
+    End Function
+
+    ''' <summary>
+    ''' The year YCOD (yr_slno) of firm FCOD in the company master (yr_server, i_data, yr_pwd, ...). The
+    ''' clients name that master "accunit" here; the stand-in's is ALLANIAMAS.
+    ''' </summary>
+    Public Function fvGetUPDMASCS(ByVal sCons As String, ByVal FCOD As Integer, ByVal YCOD As Integer, ByVal wusr As String, ByVal wpwd As String) As DataSet
+        If String.Equals(CatalogOf(sCons), "accunit", StringComparison.OrdinalIgnoreCase) Then sCons = "Initial Catalog=ALLANIAMAS"
+        Return GetDataSet(sCons, "select yr_code, yr_slno, yr_year, yr_server, yr_database, yr_pwd, i_data from yearmas where yr_code = @f and yr_slno = @y", "f", FCOD, "y", YCOD)
+    End Function
+
 End Class
 End Namespace

@@ -1252,5 +1252,15 @@ Partial Public Class DBService
             "ac", Trim(BrAcCode), "no", Trim(Billno), "br", Trim(Brcod), "typ", Typ)
     End Function
 
+    ''' <summary>
+    ''' The lines of indent Ino (Billing's Indent button): of the branch whose account the bill's
+    ''' customer sCucode is, else of the bill's branch sBrcod (id_pmcod, id_qty, id_stock, id_indent).
+    ''' </summary>
+    Public Function fvGetrecallIndent(ByVal sc As String, ByVal Ino As String, ByVal sCucode As String, ByVal sBrcod As String) As DataSet
+        Return GetDataSet(StockCon(sc), "select d.bi_pmcod as id_pmcod, d.bi_qty as id_qty, d.bi_stk as id_stock, d.bi_vno as id_indent from brindentdet d " &
+            "where d.bi_vno = @ino and d.bi_brcod = coalesce((select br_cod from brmas where br_accod = @cu limit 1), @br) order by d.bi_sno, d.bi_id",
+            "ino", CInt(Val(Ino)), "cu", Trim(sCucode), "br", Trim(sBrcod))
+    End Function
+
 End Class
 End Namespace
