@@ -1230,10 +1230,12 @@ Partial Public Class DBService
     ''' taken in yet (trh_importid, trh_importtype), for GRN Entry's Import list.
     ''' </summary>
     Public Function fvImportBillHEAD(ByVal sConnStr As String, ByVal BrAcCode As String) As DataSet
-        Return GetDataSet(sConnStr, "select b.br_nm as ""Branch"", i.sh_id, i.sh_no as ""BillNo"", i.sh_dt as ""Date"", i.sh_amt as ""Amount"", i.sh_brcod as ""Br_cod"", i.typ as ""Type"" " &
+        Using Cn As NpgsqlConnection = Connect(sConnStr)
+            Return Fill(Cn, "select b.br_nm as ""Branch"", i.sh_id as ""SH_ID"", i.sh_no as ""BillNo"", i.sh_dt as ""Date"", i.sh_amt as ""Amount"", i.sh_brcod as ""Br_Cod"", i.typ as ""Type"" " &
             "from (" & BranchBills & ") i left join brmas b on b.br_cod = i.sh_brcod " &
             "where not exists (select 1 from trcthead r where r.trh_importid = i.sh_id and r.trh_importtype = i.typ) order by i.sh_dt, i.sh_id",
-            "ac", Trim(BrAcCode))
+            "SH_ID Br_Cod", New Object() {"ac", Trim(BrAcCode)})
+        End Using
     End Function
 
     Private Const BranchBillLine As String = "sd_shid, sd_slno, sd_pmid, sd_pc, sd_qty, sd_frq, sd_bun, sd_un, sd_uom, sd_bn, sd_exp, sd_srt, sd_mrp, sd_amt, sd_disper, sd_disamt, sd_stper, sd_taxamt, sd_cess, sd_cess2"

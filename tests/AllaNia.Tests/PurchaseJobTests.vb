@@ -614,4 +614,36 @@ Public Class PurchaseJobTests
                    f.Close()
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub A_GRN_is_imported_from_another_branchs_transfer_and_leaves_the_pending_list()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Seed()
+                   Dim no = "PS2T" & (Date.Now.Ticks Mod 1000000)
+                   Dim Srv As New DBService.DBService With {.Url = m_URL}
+                   For Each s In {"insert into brmas (br_cod, br_nm, br_accod, br_prefix) select 'PS2B', 'PS2 BRANCH', 'PS2SUP', 'PB' where not exists (select 1 from brmas where br_cod = 'PS2B')",
+                                  "insert into tfrhead (sh_no, sh_brcod, sh_dt, sh_cucod, sh_amt) values ('" & no & "', 'PS2B', current_date, 'HO', 36)",
+                                  "insert into tfrdet (sd_shid, sd_slno, sd_pc, sd_pmid, sd_qty, sd_frq, sd_bun, sd_un, sd_srt, sd_mrp, sd_amt) select sh_id, 1, 'PS2P1', pm_id, 4, 0, 1, 1, 9, 12, 36 " &
+                                  "from tfrhead, promas where sh_no = '" & no & "' and pm_cod = 'PS2P1'"}
+                       Assert.True(Srv.fbUPDAquery(m_Constring, s, "", ""), s)
+                   Next
+                   Dim f = OpenFrom(Of Purchase)(m.GRNEntryToolStripMenuItem)
+                   f.CmdImport.PerformClick()
+                   Dim pend = CType(f.DgvPend.DataSource, DataTable)
+                   Dim i = pend.Rows.IndexOf(pend.Select("BillNo = '" & no & "'").Single())
+                   f.DgvPend.CurrentCell = f.DgvPend.Rows(i).Cells("BillNo")
+                   Handler(f, "DgvPend_CellDoubleClick", f.DgvPend, New DataGridViewCellEventArgs(0, i))
+                   Assert.Equal("PS2P1", f.KtFlex1.get_TextMatrix(1, 1))
+                   Assert.Equal(4.0, Val(f.KtFlex1.get_TextMatrix(1, 4)))
+                   Assert.Equal("PS2SUP", f.txtSupCode.Text)
+                   Assert.Equal(no, f.txtBillNo.Text)
+                   f.Btnsave.PerformClick()
+                   Assert.Equal("2", Scalar("select trh_importtype from trcthead where trh_rn = '" & no & "'"))
+                   f.CmdImport.PerformClick()
+                   Assert.Empty(CType(f.DgvPend.DataSource, DataTable).Select("BillNo = '" & no & "'"))
+                   f.Close()
+               End Sub)
+    End Sub
+
 End Class

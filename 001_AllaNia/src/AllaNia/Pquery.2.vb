@@ -13,7 +13,7 @@ Partial Public Class Pquery
     ''' </summary>
     Dim Psrdatafn As New ClassPurchaseReportfn
     Dim Crow As Double
-    Dim M_Dt As DataTable
+    Dim M_Dt As New DataTable
     Private Ledcode As String
     Private Ledflg As Boolean
 

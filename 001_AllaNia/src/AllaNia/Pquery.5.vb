@@ -292,13 +292,11 @@ Partial Public Class Pquery
         DgvRpt.ColumnHeadersDefaultCellStyle.ForeColor = Color.White
         DgvRpt.ColumnHeadersDefaultCellStyle.Font = New Font(DgvRpt.Font, FontStyle.Bold)
         DgvRpt.ReadOnly = True
-        ' DataGridView column names are matched without regard to case, so "MONTH" finds the Month
-        ' column.
-        DgvRpt.Columns("MONTH").Width = 200
+        DgvRpt.Columns("Month").Width = 200
         DgvRpt.Columns("Purchase").Width = 200
 
-        DgvRpt.Columns("PURCHASE").HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleRight
-        DgvRpt.Columns("PURCHASE").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
+        DgvRpt.Columns("Purchase").HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleRight
+        DgvRpt.Columns("Purchase").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
 
         DgvRpt.Columns("Total").HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleRight
         DgvRpt.Columns("Total").DefaultCellStyle.Alignment = DataGridViewContentAlignment.MiddleRight
@@ -337,7 +335,7 @@ Partial Public Class Pquery
         DgvRpt.ColumnHeadersDefaultCellStyle.ForeColor = Color.White
         DgvRpt.ColumnHeadersDefaultCellStyle.Font = New Font(DgvRpt.Font, FontStyle.Bold)
         DgvRpt.ReadOnly = True
-        DgvRpt.Columns("MONTH").Width = 200
+        DgvRpt.Columns("Month").Width = 200
         DgvRpt.Columns("Sales").Width = 200
 
         DgvRpt.Columns("Sales").HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleRight

@@ -338,18 +338,16 @@ Partial Public Class Purchase
             ' These column names must match the result of GET_TFRBILLPENDING. A missing name
             ' returns Nothing here, and setting a property on it throws.
             .Item("Branch").Width = 200
-            .Item("sh_id").Visible = False
+            .Item("SH_ID").Visible = False
             .Item("BillNo").Width = 100
-            .Item("Br_cod").HeaderText = "Br.Code"
+            .Item("Br_Cod").HeaderText = "Br.Code"
             .Item("Type").Visible = True
         End With
         DgvPend.Focus()
     End Sub
 
     Private Sub DgvPend_CellDoubleClick(sender As Object, e As DataGridViewCellEventArgs) Handles DgvPend.CellDoubleClick
-        ' Name lookups on grid columns ignore case, so "SH_ID" and "Br_Cod" resolve to the sh_id
-        ' and Br_cod columns. A zero SH_ID means the clicked row holds no bill, and nothing
-        ' happens.
+        ' A zero SH_ID means the clicked row holds no bill, and nothing happens.
         If Not rnull(DgvPend.Rows(DgvPend.CurrentRow.Index).Cells("SH_ID").Value) = 0 Then
 
             TxtIbno.Text = Trim(RnullS(DgvPend.Rows(DgvPend.CurrentRow.Index).Cells("BillNo").Value))
