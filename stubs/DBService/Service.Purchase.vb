@@ -1264,5 +1264,41 @@ Partial Public Class DBService
             "ino", CInt(Val(Ino)), "cu", Trim(sCucode), "br", Trim(sBrcod))
     End Function
 
+    ' The packs of product @pc sent to branch @br on branch transfers (tfrhead, not cancelled) that no
+    ' GRN there has taken in yet (goods in transit).
+    Private Const InTransit As String = "coalesce((select sum(coalesce(d.sd_qty, 0) + coalesce(d.sd_frq, 0)) from tfrdet d join tfrhead h on h.sh_id = d.sd_shid " &
+        "where d.sd_pc = @pc and h.sh_cucod = @br and coalesce(h.sh_flg, '') <> 'C' and not exists (select 1 from trcthead r where r.trh_importid = h.sh_id and r.trh_importtype = 2)), 0) " &
+        "/ coalesce((select nullif(pm_un, 0) from promas where pm_cod = @pc), 1)"
+
+    ''' <summary>Indent's goods in transit of product pmcod to branch BRCOD (git), one row.</summary>
+    Public Function fvGetGit(ByVal Scon As String, ByVal pmcod As String, ByVal BRCOD As String, ByVal wusr As String, ByVal Wpwd As String) As DataSet
+        Return GetDataSet(StockCon(Scon), "select " & InTransit & " as git", "pc", Trim(pmcod), "br", Trim(BRCOD))
+    End Function
+
+    ''' <summary>
+    ''' What Indent and Purchase Order show of product pmcod for branch Brcod, in packs: its sales (with
+    ''' the branch transfers when sopt is 1) of the current (CMS) and past months (lms1, 2, 3, 6, 12);
+    ''' its goods in transit (GIT); its company, sub group, group and supplier names with the stock of
+    ''' every branch (VST_QTY); its sales of dtf to dtt and the branch's stock; its last purchase (BK_).
+    ''' </summary>
+    Public Function fvGetLASTMONTHSALES(ByVal Sc As String, ByVal dtf As String, ByVal dtt As String, ByVal sopt As Integer, ByVal Dtfr As String, ByVal Dtto As String, ByVal Dtfr2 As String, ByVal Dtto2 As String, ByVal Cdtf As String, ByVal Cdtt As String, ByVal DTFR3 As String, ByVal dtto3 As String, ByVal dtfr6 As String, ByVal dtto6 As String, ByVal dtfr12 As String, ByVal dtto12 As String, ByVal pmcod As String, ByVal Brcod As String) As DataSet
+        Dim Un As String = "coalesce((select nullif(pm_un, 0) from promas where pm_cod = @pc), 1)"
+        Dim Sold As Func(Of String, String) = Function(P) "coalesce((select sum(q) from (select d.sd_qty as q, d.sd_dt, d.sd_brcod, d.sd_shid from saldet d where d.sd_pc = @pc " &
+            "and not exists (select 1 from salhead h where h.sh_id = d.sd_shid and h.sh_flg = 'C') union all select d.sd_qty, d.sd_dt, d.sd_brcod, d.sd_shid from tfrdet d " &
+            "where @sopt = 1 and d.sd_pc = @pc) s where (@br = '' or s.sd_brcod = @br) and s.sd_dt::date between @" & P & "f and @" & P & "t), 0) / " & Un
+        Return GetDataSet(Sc, "select " & Sold("c") & " as ""CMS"", " & Sold("l1") & " as lms1, " & Sold("l2") & " as lms2, " & Sold("l3") & " as lms3, " &
+            Sold("l6") & " as lms6, " & Sold("l12") & " as lms12; " &
+            "select " & InTransit & " as ""GIT""; " &
+            "select c.cm_nm as ""CM_NM"", g.sg_nm as ""CT_NM"", e.ge_nm as ""GE_NM"", a.ac_nm as ""SU_NM"", " &
+            "coalesce((select sum(st_qty) from stomas where st_cod = p.pm_cod), 0) / coalesce(nullif(p.pm_un, 0), 1) as ""VST_QTY"" from promas p " &
+            "left join commas c on c.cm_cod = p.pm_cc left join sgroup g on g.sg_cod = p.pm_sg left join genmas e on e.ge_cod = p.pm_ig left join acmas a on a.ac_cod = p.pm_sup where p.pm_cod = @pc; " &
+            "select " & Sold("s") & " as sales, coalesce((select sum(st_qty) from stomas where st_cod = @pc and (@br = '' or st_brcod = @br)), 0) / " & Un & " as stock; " &
+            "select h.rh_rn as ""BK_PBILLNO"", h.rh_bdt as ""BK_PBDT"", d.rd_qty as ""BK_PQTY"", d.rd_frq as ""BK_PFRQ"", d.rd_prt as ""BK_PRT"" from rctdet d join rcthead h on h.rh_id = d.rd_rhid " &
+            "where d.rd_pc = @pc and coalesce(h.rh_flg, '') <> 'C' order by h.rh_dt desc, h.rh_id desc limit 1",
+            "pc", Trim(pmcod), "br", Trim(Brcod), "sopt", sopt, "sf", StmDate(dtf).Date, "st", StmDate(dtt).Date, "cf", StmDate(Cdtf).Date, "ct", StmDate(Cdtt).Date,
+            "l1f", StmDate(Dtfr).Date, "l1t", StmDate(Dtto).Date, "l2f", StmDate(Dtfr2).Date, "l2t", StmDate(Dtto2).Date, "l3f", StmDate(DTFR3).Date, "l3t", StmDate(dtto3).Date,
+            "l6f", StmDate(dtfr6).Date, "l6t", StmDate(dtto6).Date, "l12f", StmDate(dtfr12).Date, "l12t", StmDate(dtto12).Date)
+    End Function
+
 End Class
 End Namespace
