@@ -651,4 +651,51 @@ Public Class PurchaseJobTests
                End Sub)
     End Sub
 
+    <Fact>
+    Public Sub Firmwise_stock_adds_the_stock_of_a_linked_firm_reached_through_its_service()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Dim Srv As New DBService.DBService With {.Url = m_URL}
+                   For Each s In {"delete from stomas where st_cod = 'PS2P9'", "insert into promas (pm_cod, pm_nm, pm_un) select 'PS2P9', 'PS2 JUG', 1 where not exists (select 1 from promas where pm_cod = 'PS2P9')",
+                                  "insert into stomas (st_cod, st_pmid, st_brcod, st_qty) select 'PS2P9', pm_id, 'HO', 4 from promas where pm_cod = 'PS2P9'",
+                                  "insert into updmas (m_url, m_firmcod, m_yearcod) values ('" & m_URL & "', 1, 1)"}
+                       Assert.True(Srv.fbUPDAquery(m_Constring, s, "", ""), s)
+                   Next
+                   Try
+                       Dim f = OpenFrom(Of GlobalStock)(m.FirmwiseStock)
+                       f.TxtPc.Text = "PS2P9"
+                       Validate(f, "TxtPc_Validating")
+                       f.BtnOk.PerformClick()
+                       ' The linked firm is this one again, so its stock is counted twice.
+                       Assert.Equal(8.0, Val(f.LblTotal.Text))
+                       f.Close()
+                   Finally
+                       Assert.True(Srv.fbUPDAquery(m_Constring, "delete from updmas", "", ""))
+                   End Try
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub An_indent_line_shows_the_products_goods_in_transit_and_its_months_sales()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Seed()
+                   Dim d = Format(m_Date, "yyyy-MM-dd")
+                   Dim Srv As New DBService.DBService With {.Url = m_URL}
+                   For Each s In {"delete from saldet where sd_pc = 'PS2P1'", "delete from tfrdet where sd_pc = 'PS2P1'",
+                                  "insert into saldet (sd_brcod, sd_pc, sd_dt, sd_qty, sd_no) values ('HO', 'PS2P1', '" & d & "', 6, 'PS2-S9')",
+                                  "insert into tfrhead (sh_no, sh_brcod, sh_dt, sh_cucod) values ('PS2G9', 'B2', '" & d & "', 'HO')",
+                                  "insert into tfrdet (sd_shid, sd_pc, sd_qty) select max(sh_id), 'PS2P1', 3 from tfrhead where sh_no = 'PS2G9'"}
+                       Assert.True(Srv.fbUPDAquery(m_Constring, s, "", ""), s)
+                   Next
+                   Dim f = OpenFrom(Of Indent)(m.BranchIndentToolStripMenuItem)
+                   f.CmdAddnew.PerformClick()
+                   Cell(f.KtFlex1, 1, 1, "PS2P1")
+                   Assert.Equal("PS2 SOAP", f.KtFlex1.get_TextMatrix(1, 2))
+                   Assert.Equal(3.0, Val(f.KtFlex1.get_TextMatrix(1, 6)))
+                   Assert.Equal(6.0, Val(f.KtFlex1.get_TextMatrix(1, 11)))
+                   f.Close()
+               End Sub)
+    End Sub
+
 End Class

@@ -469,4 +469,68 @@ Public Class SalesJobTests
                End Sub)
     End Sub
 
+    <Fact>
+    Public Sub Billing_shows_a_products_sales_movement_and_the_customers_outstanding_bills()
+        Ui.Run(Sub()
+                   Dim m = T2.Admin()
+                   Product("S2MV", 10, 20)
+                   Dim no = BillFor("S2MV", "", "", "")
+                   m.BillingToolStripMenuItem.PerformClick()
+                   Dim b = m.MdiChildren.OfType(Of Billing)().Last()
+                   b.TxtCrCode.Text = "C001"
+                   Screens.Validate(b, "TxtCrCode_Validating")
+                   b.BtnMovement.PerformClick()
+                   b.TxtMpc.Text = "S2MV"
+                   b.TxtMparty.Text = "C001"
+                   b.BtnGet.Focus()
+                   b.BtnGet.PerformClick()
+                   Dim mv = CType(Screens.GridSource(b), DataTable)
+                   Assert.Equal(1.0, CDbl(mv.Select("GrnNo = '" & no & "'").Single()("Qty")))
+                   Dim t As New System.Windows.Forms.Timer With {.Interval = 200}
+                   Dim bills As DataTable = Nothing
+                   AddHandler t.Tick, Sub()
+                                          Dim o = Ui.Open(Of BillOut)()
+                                          If o Is Nothing OrElse Not o.Visible Then Exit Sub
+                                          t.Stop()
+                                          bills = CType(Screens.GridSource(o), DataTable)
+                                          o.Close()
+                                      End Sub
+                   t.Start()
+                   b.BtnOut.PerformClick()
+                   Assert.NotNull(bills)
+                   Assert.Single(bills.Select("Billno = '" & no & "'"))
+                   Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub POS_pays_out_a_sales_return_once()
+        Ui.Run(Sub()
+                   Dim m = T2.Admin()
+                   Product("S2SP", 6, 20)
+                   Dim r As New ClassBilling With {.Billtype = 1, .Brcod = "HO", .Crcode = "C001", .Rc = "R01", .Tot = 12, .Netamt = 12, .BillDate = m_Date, .Refdt = Format(m_Date, "yyyy-MM-dd"),
+                                                   .Orddet = "<NewDataSet><Table><TRD_PC>S2SP</TRD_PC><TRD_QTY>2</TRD_QTY><TRD_BUN>1</TRD_BUN><TRD_SRT>6</TRD_SRT></Table></NewDataSet>"}
+                   Dim msg As String = ""
+                   Call New ClassBillingFn().UpdateSalesreturn(r, msg)
+                   Assert.True(r.Billno <> "", msg)
+                   Dim p = Screens.OpenFrom(Of POSNEW)(m.POSBillingToolStripMenuItem)
+                   p.CmdSrpay.PerformClick()
+                   ' The scanned card carries four characters before the return's number.
+                   p.TxtSrpaycardno.Text = "SRN-" & r.Billno
+                   Screens.Validate(p, "TxtSrpaycardno_Validating")
+                   Assert.Equal(12.0, Val(p.TxtSrpaycardno.Tag))
+                   ' The payment is saved before its slip goes to the printer, which a test machine may lack.
+                   Try
+                       p.CmdSrpayPrint.PerformClick()
+                   Catch ex As Drawing.Printing.InvalidPrinterException
+                   End Try
+                   Assert.Equal("12", Screens.Scalar("select sum(bp_amt) from billpay where bp_cod = 'SR' and bp_no = '" & r.Billno & "'"))
+                   p.CmdSrpay.PerformClick()
+                   p.TxtSrpaycardno.Text = "SRN-" & r.Billno
+                   Screens.Validate(p, "TxtSrpaycardno_Validating")
+                   Assert.Equal(0.0, Val(p.TxtSrpaycardno.Tag))
+                   Close()
+               End Sub)
+    End Sub
+
 End Class
