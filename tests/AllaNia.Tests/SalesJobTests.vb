@@ -533,4 +533,29 @@ Public Class SalesJobTests
                End Sub)
     End Sub
 
+    <Fact>
+    Public Sub A_bill_copy_keeps_its_QR_image_when_the_setting_asks_for_one()
+        Ui.Run(Sub()
+                   Dim m = T2.Admin()
+                   Product("S2QR", 10, 20)
+                   Dim no = BillFor("S2QR", "", "", "")
+                   Dim Srv As New DBService.DBService With {.Url = m_URL}
+                   Dim was = Screens.Scalar("select coalesce(sy_qrcode, 0) from sysc")
+                   Assert.True(Srv.fbUPDAquery(m_Constring, "update sysc set sy_qrcode = 1", "", ""))
+                   Try
+                       m.BillingToolStripMenuItem.PerformClick()
+                       Dim b = m.MdiChildren.OfType(Of Billing)().Last()
+                       b.BtnCopy.PerformClick()
+                       b.TxtCopybranch.Text = "HO"
+                       b.TxtCno.Text = no
+                       b.CmbCtyp.SelectedIndex = 0
+                       b.BtnCopyOk.PerformClick()
+                       Assert.Equal("1", Screens.Scalar("select count(*) from qrimage where billno = '" & no & "' and length(img) > 0"))
+                   Finally
+                       Assert.True(Srv.fbUPDAquery(m_Constring, "update sysc set sy_qrcode = " & was, "", ""))
+                   End Try
+                   Close()
+               End Sub)
+    End Sub
+
 End Class
