@@ -730,20 +730,24 @@ Partial Public Class DBService
     End Function
 
     ''' <summary>
-    ''' GRN Entry's new product (a serialised ClassProduct): saved under the code typed (CPM_COD) when no
-    ''' product has it, else under the next numeric code, with its name, pack, group, sub group
-    ''' (CPM_CAT), company, department, barcode, rates and taxes. The answer is its code.
+    ''' GRN Entry's product panel (a serialised ClassProduct), opened for a product that lacks its group, sub
+    ''' group or company: the product of code CPM_COD gets the name, pack, group, sub group (CPM_CAT),
+    ''' company, department, unit, barcode, rates and taxes given; a code no product has (the next numeric
+    ''' code when it is blank) is added with them. The answer is its code.
     ''' </summary>
     Public Function fbAddProMasGrct(ByVal Ts As String, ByVal sCons As String, ByVal wusr As String, ByVal wpwd As String) As String
         Dim X As New XmlData(Ts)
+        Dim Cod As String = X.Text("CPM_COD")
+        If Cod = "" Then Cod = fSGetNewpmcode(sCons, wusr, wpwd)
+        Dim Pars() As Object = {"cod", Cod, "nm", X.Text("CPM_NM"), "pac", X.Text("Cpm_Pac"), "ig", X.Text("CPM_IG"), "sg", X.Text("CPM_CAT"), "cc", X.Text("CPM_CC"),
+            "dept", X.Text("Cpm_Dept"), "uom", X.Text("CPM_UNP"), "barcode", X.Text("CPM_BARCODE"), "kgs", X.Num("CPM_WEIGHT"), "prt", X.Num("CPM_PRT"), "srt", X.Num("CPM_SRT"),
+            "mrp", X.Num("CPM_MRP"), "ptax", X.Num("Cpm_Ptax"), "tps", X.Num("Cpm_Tps")}
         Using Cn As NpgsqlConnection = Connect(sCons)
-            Dim Cod As String = X.Text("CPM_COD")
-            If Cod = "" OrElse Scalar(Cn, "select 1 from promas where pm_cod = @cod", "cod", Cod) IsNot Nothing Then Cod = fSGetNewpmcode(sCons, wusr, wpwd)
-            Run(Cn, "insert into promas (pm_cod, pm_nm, pm_pac, pm_ig, pm_sg, pm_cc, pm_dept, pm_barcode, pm_kgs, pm_prt, pm_srt, pm_mrp, pm_ptax, pm_tps, pm_un) " &
-                "values (@cod, @nm, @pac, @ig, @sg, @cc, @dept, @barcode, @kgs, @prt, @srt, @mrp, @ptax, @tps, 1)",
-                "cod", Cod, "nm", X.Text("CPM_NM"), "pac", X.Text("Cpm_Pac"), "ig", X.Text("CPM_IG"), "sg", X.Text("CPM_CAT"), "cc", X.Text("CPM_CC"),
-                "dept", X.Text("Cpm_Dept"), "barcode", X.Text("CPM_BARCODE"), "kgs", X.Num("CPM_WEIGHT"), "prt", X.Num("CPM_PRT"), "srt", X.Num("CPM_SRT"),
-                "mrp", X.Num("CPM_MRP"), "ptax", X.Num("Cpm_Ptax"), "tps", X.Num("Cpm_Tps"))
+            If Run(Cn, "update promas set pm_nm = @nm, pm_pac = @pac, pm_ig = @ig, pm_sg = @sg, pm_cc = @cc, pm_dept = @dept, pm_uom = @uom, pm_barcode = @barcode, pm_kgs = @kgs, " &
+                    "pm_prt = @prt, pm_srt = @srt, pm_mrp = @mrp, pm_ptax = @ptax, pm_tps = @tps where pm_cod = @cod", Pars) = 0 Then
+                Run(Cn, "insert into promas (pm_cod, pm_nm, pm_pac, pm_ig, pm_sg, pm_cc, pm_dept, pm_uom, pm_barcode, pm_kgs, pm_prt, pm_srt, pm_mrp, pm_ptax, pm_tps, pm_un) " &
+                    "values (@cod, @nm, @pac, @ig, @sg, @cc, @dept, @uom, @barcode, @kgs, @prt, @srt, @mrp, @ptax, @tps, 1)", Pars)
+            End If
             Return Cod
         End Using
     End Function
