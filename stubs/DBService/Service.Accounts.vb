@@ -1,5 +1,5 @@
 ' Stand-in for the DBService web service: the web methods of the account master (ClassAcmasFn) and
-' the group master (ClassGrmasFn).
+' the group master (ClassGrmasFn); the lookup of an account by its phone (mobile) number.
 Imports Npgsql
 
 Namespace allaNia.DBService

@@ -1,7 +1,8 @@
 ' Stand-in for the DBService web service: the web methods of the product masters (ClassProductFn,
 ' ClassProcatFn, ClassCompanyFn, ClassGenericFn, ClassPTxMasFn, ClassStockFn, ClassBarcodeFn) and
 ' of the screens that call the service for them (ProctMaster, RackNRate, ProductSubCat, PtaxMaster,
-' BarcodeForm). A delete answers 1 when the record is in use and was kept, as the screens read it.
+' BarcodeForm), GRN Entry's product panel, Product Info's purchase and sales tabs, and the copy of a
+' product to the firms linked in updmas. A delete answers 1 when the record is in use and was kept, as the screens read it.
 Imports System.Xml
 Imports Npgsql
 

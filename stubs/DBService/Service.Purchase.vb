@@ -1,6 +1,8 @@
 ' Stand-in for the DBService web service: the web methods of purchase and the stock tools. Stock
 ' adjustment (StkAdj through ClassSpAdjFn): tables adjhead and adjdet (sql/accounts.Purchase.sql),
-' stock in stomas (ST_QTY in loose units, as StkAdj's stock check compares it).
+' stock in stomas (ST_QTY in loose units, as StkAdj's stock check compares it). GRN Entry's Import takes
+' in another branch's sales bill or transfer made out to this branch; Billing's Indent button recalls an
+' indent's lines; Indent and Purchase Order read a product's goods in transit and past months' sales.
 Imports System.Globalization
 Imports System.Xml
 Imports Npgsql

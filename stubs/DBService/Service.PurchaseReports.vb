@@ -1,4 +1,5 @@
-' Stand-in for the DBService web service: the web methods of the purchase and stock reports. The
+' Stand-in for the DBService web service: the web methods of the purchase and stock reports (and of
+' the bill screens' and Product Info's stock ledger and sales movement of a product). The
 ' account-side purchase register (AcPurRegNew) and purchase return register (AcPretRegNew) read the
 ' purchase vouchers ('04': supplier credited on line 0, purchase and tax heads debited) and purchase
 ' return vouchers ('06': supplier debited, heads credited) of the ledger table
