@@ -530,11 +530,12 @@ Public Class SalesJobTests
                End Sub)
     End Sub
 
-    ''' <summary>A bill of one code at 10 to C001 with the given order number, customer name and mobile, saved as Billing saves it.</summary>
-    Private Shared Function BillFor(code As String, orderno As String, name As String, mobile As String) As String
-        Dim b As New ClassBilling With {.Billtype = 0, .Brcod = "HO", .Crcode = "C001", .Cuname = name, .MobileNo = mobile, .Orderno = orderno, .Rc = "R01", .Tot = 10, .Netamt = 10, .BillDate = m_Date,
+    ''' <summary>A bill of one code at 10 to a customer (C001 unless given) with the given order number, name and mobile, on credit, saved as Billing saves it.</summary>
+    Private Shared Function BillFor(code As String, orderno As String, name As String, mobile As String, Optional party As String = "C001") As String
+        Dim b As New ClassBilling With {.Billtype = 0, .Brcod = "HO", .Crcode = party, .Cuname = name, .MobileNo = mobile, .Orderno = orderno, .Rc = "R01", .Tot = 10, .Netamt = 10, .BillDate = m_Date,
                                         .Orddet = "<NewDataSet><Table><TRD_PC>" & code & "</TRD_PC><TRD_QTY>1</TRD_QTY><TRD_BUN>1</TRD_BUN><TRD_SRT>10</TRD_SRT></Table></NewDataSet>",
-                                        .Paydet = "", .Offerdet = "", .AddLessDet = ""}
+                                        .Paydet = "<NewDataSet><Table><PAY_COD>" & party & "</PAY_COD><PAY_RATE>10</PAY_RATE><PAY_QTY>1</PAY_QTY><PAY_AMT>10</PAY_AMT></Table></NewDataSet>",
+                                        .Offerdet = "", .AddLessDet = ""}
         Dim msg As String = ""
         Call New ClassBillingFn().UpdateOFFERBill(b, msg)
         Assert.True(b.Billno <> "", msg)
@@ -629,14 +630,15 @@ Public Class SalesJobTests
         Ui.Run(Sub()
                    Dim m = T2.Admin()
                    Product("S2MV", 10, 20)
-                   Dim no = BillFor("S2MV", "", "", "")
+                   T2.Account("S2MVC", "S2 MOVEMENT CUSTOMER", "SD")
+                   Dim no = BillFor("S2MV", "", "", "", "S2MVC")
                    m.BillingToolStripMenuItem.PerformClick()
                    Dim b = m.MdiChildren.OfType(Of Billing)().Last()
-                   b.TxtCrCode.Text = "C001"
+                   b.TxtCrCode.Text = "S2MVC"
                    Screens.Validate(b, "TxtCrCode_Validating")
                    b.BtnMovement.PerformClick()
                    b.TxtMpc.Text = "S2MV"
-                   b.TxtMparty.Text = "C001"
+                   b.TxtMparty.Text = "S2MVC"
                    b.BtnGet.Focus()
                    b.BtnGet.PerformClick()
                    Dim mv = CType(Screens.GridSource(b), DataTable)
