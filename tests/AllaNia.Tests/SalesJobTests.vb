@@ -532,7 +532,7 @@ Public Class SalesJobTests
 
     ''' <summary>A bill of one code at 10 to a customer (C001 unless given) with the given order number, name and mobile, on credit, saved as Billing saves it.</summary>
     Private Shared Function BillFor(code As String, orderno As String, name As String, mobile As String, Optional party As String = "C001") As String
-        Dim b As New ClassBilling With {.Billtype = 0, .Brcod = "HO", .Crcode = party, .Cuname = name, .MobileNo = mobile, .Orderno = orderno, .Rc = "R01", .Tot = 10, .Netamt = 10, .BillDate = m_Date,
+        Dim b As New ClassBilling With {.Billtype = 0, .Brcod = "HO", .Crcode = party, .Cuid = Val(Screens.Scalar("select ac_id from acmas where ac_cod = '" & party & "'")), .Cuname = name, .MobileNo = mobile, .Orderno = orderno, .Rc = "R01", .Tot = 10, .Netamt = 10, .BillDate = m_Date,
                                         .Orddet = "<NewDataSet><Table><TRD_PC>" & code & "</TRD_PC><TRD_QTY>1</TRD_QTY><TRD_BUN>1</TRD_BUN><TRD_SRT>10</TRD_SRT></Table></NewDataSet>",
                                         .Paydet = "<NewDataSet><Table><PAY_COD>" & party & "</PAY_COD><PAY_RATE>10</PAY_RATE><PAY_QTY>1</PAY_QTY><PAY_AMT>10</PAY_AMT></Table></NewDataSet>",
                                         .Offerdet = "", .AddLessDet = ""}
@@ -714,4 +714,37 @@ Public Class SalesJobTests
                    Close()
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub Billing_recalls_an_indent_and_shows_the_rates_the_customer_was_billed_at()
+        Ui.Run(Sub()
+                   Dim m = T2.Admin()
+                   Product("S2CR", 10, 20)
+                   Dim no = BillFor("S2CR", "", "", "")
+                   Dim Srv As New DBService.DBService With {.Url = m_URL}
+                   For Each s In {"delete from brindentdet where bi_vno = 9402 and bi_brcod = 'HO'", "delete from brindent where bi_vno = 9402 and bi_brcod = 'HO'",
+                                  "insert into brindent (bi_vno, bi_brcod, bi_dt, bi_flg) values (9402, 'HO', current_date, 'A')",
+                                  "insert into brindentdet (bi_vno, bi_brcod, bi_sno, bi_pmcod, bi_qty) values (9402, 'HO', 1, 'S2CR', 5)"}
+                       Assert.True(Srv.fbUPDAquery(m_Constring, s, "", ""), s)
+                   Next
+                   m.BillingToolStripMenuItem.PerformClick()
+                   Dim b = m.MdiChildren.OfType(Of Billing)().Last()
+                   b.TxtCrCode.Text = "C001"
+                   Screens.Validate(b, "TxtCrCode_Validating")
+                   Answer("9402")
+                   b.BtnIndent.PerformClick()
+                   Assert.Equal("S2CR", b.KtFlex1.get_TextMatrix(1, 1))
+                   Assert.Equal(5.0, Val(b.KtFlex1.get_TextMatrix(1, 3)))
+                   ' F5 on the line shows the rates the customer was billed the product at.
+                   b.KtFlex1.Row = 1
+                   Dim g = b.KtFlex1.Controls.OfType(Of DataGridView)().First()
+                   Dim k = Message.Create(g.Handle, &H100, New IntPtr(Keys.F5), IntPtr.Zero)
+                   If Not g.PreProcessMessage(k) Then g.WindowTarget.OnMessage(k)
+                   Application.DoEvents()
+                   Dim r = CType(b.DgvRate.DataSource, DataTable).Select("BillNo = '" & no & "'").Single()
+                   Assert.Equal(10.0, Val(CStr(r("Rate"))))
+                   Close()
+               End Sub)
+    End Sub
+
 End Class
