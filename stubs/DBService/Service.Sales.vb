@@ -923,9 +923,15 @@ Partial Public Class DBService
             "mob", Trim(sCode))
     End Function
 
-    ''' <summary>The head of a sales bill for POS's copy panel, as fvGetBillHead gives it.</summary>
+    ''' <summary>
+    ''' The head of a sales bill for POS's copy panel, as fvGetBillHead gives it; POS names no branch until
+    ''' it has saved a bill, and then the bill of that number is looked up in any branch.
+    ''' </summary>
     Public Function fvGetBillHeadPOS(ByVal sCons As String, ByVal sBillno As String, ByVal sType As String, ByVal sBrcod As String) As DataSet
-        Return fvGetBillHead(sCons, sBillno, sType, sBrcod, "", "")
+        If Trim(sBrcod) <> "" Then Return fvGetBillHead(sCons, sBillno, sType, sBrcod, "", "")
+        Return GetDataSet(sCons, "select sh_id, sh_no, sh_dt, sh_cucod as sh_crcode, sh_name as sh_cunm, sh_amt as sh_tot, sh_tax as sh_taxamt, " &
+            "coalesce(sh_amt, 0) - coalesce(sh_disamt, 0) + coalesce(sh_tax, 0) + coalesce(sh_cess, 0) + coalesce(sh_coi, 0) as sh_netamt " &
+            "from salhead where sh_no = @no and trim(@typ) = '1' and coalesce(sh_flg, '') <> 'C' order by sh_id desc limit 1", "no", Trim(sBillno), "typ", sType)
     End Function
 
     ''' <summary>
