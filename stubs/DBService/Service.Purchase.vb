@@ -1,6 +1,8 @@
 ' Stand-in for the DBService web service: the web methods of purchase and the stock tools. Stock
 ' adjustment (StkAdj through ClassSpAdjFn): tables adjhead and adjdet (sql/accounts.Purchase.sql),
-' stock in stomas (ST_QTY in loose units, as StkAdj's stock check compares it).
+' stock in stomas (ST_QTY in loose units, as StkAdj's stock check compares it). GRN Entry's Import takes
+' in another branch's sales bill or transfer made out to this branch; Billing's Indent button recalls an
+' indent's lines; Indent and Purchase Order read a product's goods in transit and past months' sales.
 Imports System.Globalization
 Imports System.Xml
 Imports Npgsql
@@ -1220,5 +1222,88 @@ Partial Public Class DBService
             "where h.rh_grn = @grn and h.rh_brcod = @br and h.rh_flg <> 'C' order by d.rd_sno", "grn", Trim(DVn), "br", Trim(Brcod))
     End Function
 #End Region
+
+    ' The bills another branch made out to this branch, by the account code of this branch (@ac): its
+    ' sales bills to that account (Type 1, salhead) and its branch transfers to this branch (Type 2,
+    ' tfrhead), not cancelled.
+    Private Const BranchBills As String = "select 1 as typ, h.sh_id, h.sh_no, h.sh_dt, h.sh_brcod, h.sh_amt from salhead h where h.sh_cucod = @ac and coalesce(h.sh_flg, '') <> 'C' " &
+        "union all select 2, h.sh_id, h.sh_no, h.sh_dt, h.sh_brcod, h.sh_amt from tfrhead h join brmas t on t.br_cod = h.sh_cucod " &
+        "where t.br_accod = @ac and coalesce(h.sh_flg, '') <> 'C'"
+
+    ''' <summary>
+    ''' The bills made out to this branch (BrAcCode, its account code) by another branch that no GRN has
+    ''' taken in yet (trh_importid, trh_importtype), for GRN Entry's Import list.
+    ''' </summary>
+    Public Function fvImportBillHEAD(ByVal sConnStr As String, ByVal BrAcCode As String) As DataSet
+        Using Cn As NpgsqlConnection = Connect(sConnStr)
+            Return Fill(Cn, "select b.br_nm as ""Branch"", i.sh_id as ""SH_ID"", i.sh_no as ""BillNo"", i.sh_dt as ""Date"", i.sh_amt as ""Amount"", i.sh_brcod as ""Br_Cod"", i.typ as ""Type"" " &
+            "from (" & BranchBills & ") i left join brmas b on b.br_cod = i.sh_brcod " &
+            "where not exists (select 1 from trcthead r where r.trh_importid = i.sh_id and r.trh_importtype = i.typ) order by i.sh_dt, i.sh_id",
+            "SH_ID Br_Cod", New Object() {"ac", Trim(BrAcCode)})
+        End Using
+    End Function
+
+    Private Const BranchBillLine As String = "sd_shid, sd_slno, sd_pmid, sd_pc, sd_qty, sd_frq, sd_bun, sd_un, sd_uom, sd_bn, sd_exp, sd_srt, sd_mrp, sd_amt, sd_disper, sd_disamt, sd_stper, sd_taxamt, sd_cess, sd_cess2"
+
+    ''' <summary>
+    ''' The lines of bill Billno of branch Brcod, of type Typ (1 a sales bill, 2 a branch transfer) made out
+    ''' to this branch (BrAcCode), with their products and the sending branch's account (BR_ACCOD, the
+    ''' GRN's supplier), for GRN Entry's Import.
+    ''' </summary>
+    Public Function fvImportBill(ByVal sConnStr As String, ByVal Billno As String, ByVal Brcod As String, ByVal Typ As Integer, ByVal BrAcCode As String) As DataSet
+        Return GetDataSet(sConnStr, "select i.sh_id, i.sh_no, i.sh_dt, b.br_accod, d.sd_pc, d.sd_qty, d.sd_frq, d.sd_bun, d.sd_un, d.sd_uom, d.sd_bn, d.sd_exp, d.sd_srt, d.sd_mrp, " &
+            "d.sd_amt, d.sd_disper, d.sd_disamt, d.sd_stper, d.sd_taxamt, d.sd_cess, d.sd_cess2, p.pm_id, p.pm_nm, p.pm_barcode, p.pm_hsn " &
+            "from (" & BranchBills & ") i join (select 1 as typ, " & BranchBillLine & " from saldet union all select 2, " & BranchBillLine & " from tfrdet) d on d.sd_shid = i.sh_id and d.typ = i.typ " &
+            "left join brmas b on b.br_cod = i.sh_brcod left join promas p on p.pm_id = d.sd_pmid " &
+            "where i.sh_no = @no and i.sh_brcod = @br and i.typ = @typ order by d.sd_slno",
+            "ac", Trim(BrAcCode), "no", Trim(Billno), "br", Trim(Brcod), "typ", Typ)
+    End Function
+
+    ''' <summary>
+    ''' The lines of indent Ino (Billing's Indent button): of the branch whose account the bill's
+    ''' customer sCucode is, else of the bill's branch sBrcod (id_pmcod, id_qty, id_stock, id_indent).
+    ''' </summary>
+    Public Function fvGetrecallIndent(ByVal sc As String, ByVal Ino As String, ByVal sCucode As String, ByVal sBrcod As String) As DataSet
+        Return GetDataSet(StockCon(sc), "select d.bi_pmcod as id_pmcod, d.bi_qty as id_qty, d.bi_stk as id_stock, d.bi_vno as id_indent from brindentdet d " &
+            "where d.bi_vno = @ino and d.bi_brcod = coalesce((select br_cod from brmas where br_accod = @cu limit 1), @br) order by d.bi_sno, d.bi_id",
+            "ino", CInt(Val(Ino)), "cu", Trim(sCucode), "br", Trim(sBrcod))
+    End Function
+
+    ' The packs of product @pc sent to branch @br on branch transfers (tfrhead, not cancelled) that no
+    ' GRN there has taken in yet (goods in transit).
+    Private Const InTransit As String = "coalesce((select sum(coalesce(d.sd_qty, 0) + coalesce(d.sd_frq, 0)) from tfrdet d join tfrhead h on h.sh_id = d.sd_shid " &
+        "where d.sd_pc = @pc and h.sh_cucod = @br and coalesce(h.sh_flg, '') <> 'C' and not exists (select 1 from trcthead r where r.trh_importid = h.sh_id and r.trh_importtype = 2)), 0) " &
+        "/ coalesce((select nullif(pm_un, 0) from promas where pm_cod = @pc), 1)"
+
+    ''' <summary>Indent's goods in transit of product pmcod to branch BRCOD (git), one row.</summary>
+    Public Function fvGetGit(ByVal Scon As String, ByVal pmcod As String, ByVal BRCOD As String, ByVal wusr As String, ByVal Wpwd As String) As DataSet
+        Return GetDataSet(StockCon(Scon), "select " & InTransit & " as git", "pc", Trim(pmcod), "br", Trim(BRCOD))
+    End Function
+
+    ''' <summary>
+    ''' What Indent and Purchase Order show of product pmcod for branch Brcod, in packs: its sales (with
+    ''' the branch transfers when sopt is 1) of the current (CMS) and past months (lms1, 2, 3, 6, 12);
+    ''' its goods in transit (GIT); its company, sub group, group and supplier names with the stock of
+    ''' every branch (VST_QTY); its sales of dtf to dtt and the branch's stock; its last purchase (BK_).
+    ''' </summary>
+    Public Function fvGetLASTMONTHSALES(ByVal Sc As String, ByVal dtf As String, ByVal dtt As String, ByVal sopt As Integer, ByVal Dtfr As String, ByVal Dtto As String, ByVal Dtfr2 As String, ByVal Dtto2 As String, ByVal Cdtf As String, ByVal Cdtt As String, ByVal DTFR3 As String, ByVal dtto3 As String, ByVal dtfr6 As String, ByVal dtto6 As String, ByVal dtfr12 As String, ByVal dtto12 As String, ByVal pmcod As String, ByVal Brcod As String) As DataSet
+        Dim Un As String = "coalesce((select nullif(pm_un, 0) from promas where pm_cod = @pc), 1)"
+        Dim Sold As Func(Of String, String) = Function(P) "coalesce((select sum(q) from (select d.sd_qty as q, d.sd_dt, d.sd_brcod, d.sd_shid from saldet d where d.sd_pc = @pc " &
+            "and not exists (select 1 from salhead h where h.sh_id = d.sd_shid and h.sh_flg = 'C') union all select d.sd_qty, d.sd_dt, d.sd_brcod, d.sd_shid from tfrdet d " &
+            "where @sopt = 1 and d.sd_pc = @pc) s where (@br = '' or s.sd_brcod = @br) and s.sd_dt::date between @" & P & "f and @" & P & "t), 0) / " & Un
+        Return GetDataSet(Sc, "select " & Sold("c") & " as ""CMS"", " & Sold("l1") & " as lms1, " & Sold("l2") & " as lms2, " & Sold("l3") & " as lms3, " &
+            Sold("l6") & " as lms6, " & Sold("l12") & " as lms12; " &
+            "select " & InTransit & " as ""GIT""; " &
+            "select c.cm_nm as ""CM_NM"", g.sg_nm as ""CT_NM"", e.ge_nm as ""GE_NM"", a.ac_nm as ""SU_NM"", " &
+            "coalesce((select sum(st_qty) from stomas where st_cod = p.pm_cod), 0) / coalesce(nullif(p.pm_un, 0), 1) as ""VST_QTY"" from promas p " &
+            "left join commas c on c.cm_cod = p.pm_cc left join sgroup g on g.sg_cod = p.pm_sg left join genmas e on e.ge_cod = p.pm_ig left join acmas a on a.ac_cod = p.pm_sup where p.pm_cod = @pc; " &
+            "select " & Sold("s") & " as sales, coalesce((select sum(st_qty) from stomas where st_cod = @pc and (@br = '' or st_brcod = @br)), 0) / " & Un & " as stock; " &
+            "select h.rh_rn as ""BK_PBILLNO"", h.rh_bdt as ""BK_PBDT"", d.rd_qty as ""BK_PQTY"", d.rd_frq as ""BK_PFRQ"", d.rd_prt as ""BK_PRT"" from rctdet d join rcthead h on h.rh_id = d.rd_rhid " &
+            "where d.rd_pc = @pc and coalesce(h.rh_flg, '') <> 'C' order by h.rh_dt desc, h.rh_id desc limit 1",
+            "pc", Trim(pmcod), "br", Trim(Brcod), "sopt", sopt, "sf", StmDate(dtf).Date, "st", StmDate(dtt).Date, "cf", StmDate(Cdtf).Date, "ct", StmDate(Cdtt).Date,
+            "l1f", StmDate(Dtfr).Date, "l1t", StmDate(Dtto).Date, "l2f", StmDate(Dtfr2).Date, "l2t", StmDate(Dtto2).Date, "l3f", StmDate(DTFR3).Date, "l3t", StmDate(dtto3).Date,
+            "l6f", StmDate(dtfr6).Date, "l6t", StmDate(dtto6).Date, "l12f", StmDate(dtfr12).Date, "l12t", StmDate(dtto12).Date)
+    End Function
+
 End Class
 End Namespace
