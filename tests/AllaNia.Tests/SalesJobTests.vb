@@ -544,4 +544,222 @@ Public Class SalesJobTests
                    Close()
                End Sub)
     End Sub
+
+    ''' <summary>A bill of one code at 10 to a customer (C001 unless given) with the given order number, name and mobile, on credit, saved as Billing saves it.</summary>
+    Private Shared Function BillFor(code As String, orderno As String, name As String, mobile As String, Optional party As String = "C001") As String
+        Dim b As New ClassBilling With {.Billtype = 0, .Brcod = "HO", .Crcode = party, .Cuid = Val(Screens.Scalar("select ac_id from acmas where ac_cod = '" & party & "'")), .Cuname = name, .MobileNo = mobile, .Orderno = orderno, .Rc = "R01", .Tot = 10, .Netamt = 10, .BillDate = m_Date,
+                                        .Orddet = "<NewDataSet><Table><TRD_PC>" & code & "</TRD_PC><TRD_QTY>1</TRD_QTY><TRD_BUN>1</TRD_BUN><TRD_SRT>10</TRD_SRT></Table></NewDataSet>",
+                                        .Paydet = "<NewDataSet><Table><PAY_COD>" & party & "</PAY_COD><PAY_RATE>10</PAY_RATE><PAY_QTY>1</PAY_QTY><PAY_AMT>10</PAY_AMT></Table></NewDataSet>",
+                                        .Offerdet = "", .AddLessDet = ""}
+        Dim msg As String = ""
+        Call New ClassBillingFn().UpdateOFFERBill(b, msg)
+        Assert.True(b.Billno <> "", msg)
+        Return b.Billno
+    End Function
+
+    <Fact>
+    Public Sub A_quotation_is_cancelled_from_its_cancel_panel()
+        Ui.Run(Sub()
+                   Dim m = T2.Admin()
+                   Product("S2QC", 15, 10)
+                   Dim b As New ClassBilling With {.Brcod = "HO", .Crcode = "C001", .Rc = "R01", .Tot = 30, .Netamt = 30, .BillDate = m_Date,
+                                                   .Orddet = "<NewDataSet><Table><TRD_PC>S2QC</TRD_PC><TRD_QTY>2</TRD_QTY><TRD_BUN>1</TRD_BUN><TRD_SRT>15</TRD_SRT></Table></NewDataSet>", .AddLessDet = ""}
+                   Dim msg As String = ""
+                   Call New ClassBillingFn().UpdateQUOTE(b, msg)
+                   Assert.True(b.Billno <> "", msg)
+                   Dim q = Screens.OpenFrom(Of QUOTE)(m.QuotationToolStripMenuItem)
+                   q.BtnCancel.PerformClick()
+                   q.Txtcancbrcod.Text = "HO"
+                   q.TxtLno.Text = b.Billno
+                   Assert.False(Screens.Validate(q, "TxtLno_Validating"))
+                   q.txtUserID.Text = "ADMIN"
+                   Ui.AnswerYes = True
+                   Try
+                       q.BtnCancelOk.PerformClick()
+                   Finally
+                       Ui.AnswerYes = False
+                   End Try
+                   Assert.Equal("Quotation Cancelled", Ui.LastMessage())
+                   Assert.Equal("C", Screens.Scalar("select sh_flg from quothead where sh_no = '" & b.Billno & "' and sh_brcod = 'HO'"))
+                   Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub A_sales_return_is_cancelled_and_its_stock_leaves_again()
+        Ui.Run(Sub()
+                   Dim m = T2.Admin()
+                   Product("S2RC", 8, 20)
+                   Dim r As New ClassBilling With {.Billtype = 1, .Brcod = "HO", .Crcode = "C001", .Rc = "R01", .Tot = 16, .Netamt = 16, .BillDate = m_Date, .Refdt = Format(m_Date, "yyyy-MM-dd"),
+                                                   .Orddet = "<NewDataSet><Table><TRD_PC>S2RC</TRD_PC><TRD_QTY>2</TRD_QTY><TRD_BUN>1</TRD_BUN><TRD_SRT>8</TRD_SRT></Table></NewDataSet>"}
+                   Dim msg As String = ""
+                   Call New ClassBillingFn().UpdateSalesreturn(r, msg)
+                   Assert.True(r.Billno <> "", msg)
+                   Dim before = Stock("S2RC")
+                   Dim c = Screens.OpenFrom(Of CreditNote)(m.SalesReturnToolStripMenuItem)
+                   c.BtnCancel.PerformClick()
+                   c.Txtcancbrcod.Text = "HO"
+                   c.TxtLno.Text = r.Billno
+                   Assert.False(Screens.Validate(c, "TxtLno_Validating"))
+                   Assert.Equal(16.0, Val(c.LblCancelAmt.Text))
+                   c.txtUserID.Text = "ADMIN"
+                   Ui.AnswerYes = True
+                   Try
+                       c.BtnCancelOk.PerformClick()
+                   Finally
+                       Ui.AnswerYes = False
+                   End Try
+                   Assert.Equal("Sales Return Cancelled", Ui.LastMessage())
+                   Assert.Equal(before - 2, Stock("S2RC"))
+                   Assert.Equal("C", Screens.Scalar("select sh_flg from srethead where sh_no = '" & r.Billno & "' and sh_brcod = 'HO'"))
+                   Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Billing_warns_of_a_billed_order_number_and_finds_a_customer_by_mobile()
+        Ui.Run(Sub()
+                   Dim m = T2.Admin()
+                   Product("S2LP", 10, 20)
+                   Dim no = BillFor("S2LP", "S2ORD7", "S2 WALKIN", "5550172")
+                   Dim Srv As New DBService.DBService With {.Url = m_URL}
+                   Dim s = "update acaddress set ad_ph = '5550171' where ad_acid = (select ac_id from acmas where ac_cod = 'C001')"
+                   Assert.True(Srv.fbUPDAquery(m_Constring, s, "", ""), s)
+                   m.BillingToolStripMenuItem.PerformClick()
+                   Dim b = m.MdiChildren.OfType(Of Billing)().Last()
+                   b.txtorderno.Text = "S2ORD7"
+                   Screens.Validate(b, "txtorderno_Validating")
+                   Assert.Equal("This order is billed under invoice No. " & no, Ui.LastMessage())
+                   b.TxtMob.Text = "5550171"
+                   Screens.Validate(b, "TxtMob_Validating")
+                   Assert.Equal("C001", b.TxtCrCode.Text)
+                   b.TxtMob.Text = "5550172"
+                   Screens.Validate(b, "TxtMob_Validating")
+                   Assert.Equal("S2 WALKIN", b.LblCrcode.Text)
+                   Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Billing_shows_a_products_sales_movement_and_the_customers_outstanding_bills()
+        Ui.Run(Sub()
+                   Dim m = T2.Admin()
+                   Product("S2MV", 10, 20)
+                   T2.Account("S2MVC", "S2 MOVEMENT CUSTOMER", "SD")
+                   Dim no = BillFor("S2MV", "", "", "", "S2MVC")
+                   m.BillingToolStripMenuItem.PerformClick()
+                   Dim b = m.MdiChildren.OfType(Of Billing)().Last()
+                   b.TxtCrCode.Text = "S2MVC"
+                   Screens.Validate(b, "TxtCrCode_Validating")
+                   b.BtnMovement.PerformClick()
+                   b.TxtMpc.Text = "S2MV"
+                   b.TxtMparty.Text = "S2MVC"
+                   b.BtnGet.Focus()
+                   b.BtnGet.PerformClick()
+                   Dim mv = CType(Screens.GridSource(b), DataTable)
+                   Assert.Equal(1.0, CDbl(mv.Select("GrnNo = '" & no & "'").Single()("Qty")))
+                   Dim t As New System.Windows.Forms.Timer With {.Interval = 200}
+                   Dim bills As DataTable = Nothing
+                   AddHandler t.Tick, Sub()
+                                          Dim o = Ui.Open(Of BillOut)()
+                                          If o Is Nothing OrElse Not o.Visible Then Exit Sub
+                                          t.Stop()
+                                          bills = CType(Screens.GridSource(o), DataTable)
+                                          o.Close()
+                                      End Sub
+                   t.Start()
+                   b.BtnOut.PerformClick()
+                   Assert.NotNull(bills)
+                   Assert.Single(bills.Select("Billno = '" & no & "'"))
+                   Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub POS_pays_out_a_sales_return_once()
+        Ui.Run(Sub()
+                   Dim m = T2.Admin()
+                   Product("S2SP", 6, 20)
+                   Dim r As New ClassBilling With {.Billtype = 1, .Brcod = "HO", .Crcode = "C001", .Rc = "R01", .Tot = 12, .Netamt = 12, .BillDate = m_Date, .Refdt = Format(m_Date, "yyyy-MM-dd"),
+                                                   .Orddet = "<NewDataSet><Table><TRD_PC>S2SP</TRD_PC><TRD_QTY>2</TRD_QTY><TRD_BUN>1</TRD_BUN><TRD_SRT>6</TRD_SRT></Table></NewDataSet>"}
+                   Dim msg As String = ""
+                   Call New ClassBillingFn().UpdateSalesreturn(r, msg)
+                   Assert.True(r.Billno <> "", msg)
+                   Dim p = Screens.OpenFrom(Of POSNEW)(m.POSBillingToolStripMenuItem)
+                   p.CmdSrpay.PerformClick()
+                   ' The scanned card carries four characters before the return's number.
+                   p.TxtSrpaycardno.Text = "SRN-" & r.Billno
+                   Screens.Validate(p, "TxtSrpaycardno_Validating")
+                   Assert.Equal(12.0, Val(p.TxtSrpaycardno.Tag))
+                   ' The payment is saved before its slip goes to the printer, which a test machine may lack.
+                   Try
+                       p.CmdSrpayPrint.PerformClick()
+                   Catch ex As Drawing.Printing.InvalidPrinterException
+                   End Try
+                   Assert.Equal("12", Screens.Scalar("select sum(bp_amt) from billpay where bp_cod = 'SR' and bp_no = '" & r.Billno & "'"))
+                   p.CmdSrpay.PerformClick()
+                   p.TxtSrpaycardno.Text = "SRN-" & r.Billno
+                   Screens.Validate(p, "TxtSrpaycardno_Validating")
+                   Assert.Equal(0.0, Val(p.TxtSrpaycardno.Tag))
+                   Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub A_bill_copy_keeps_its_QR_image_when_the_setting_asks_for_one()
+        Ui.Run(Sub()
+                   Dim m = T2.Admin()
+                   Product("S2QR", 10, 20)
+                   Dim no = BillFor("S2QR", "", "", "")
+                   Dim Srv As New DBService.DBService With {.Url = m_URL}
+                   Dim was = Screens.Scalar("select coalesce(sy_qrcode, 0) from sysc")
+                   Assert.True(Srv.fbUPDAquery(m_Constring, "update sysc set sy_qrcode = 1", "", ""))
+                   Try
+                       m.BillingToolStripMenuItem.PerformClick()
+                       Dim b = m.MdiChildren.OfType(Of Billing)().Last()
+                       b.BtnCopy.PerformClick()
+                       b.TxtCopybranch.Text = "HO"
+                       b.TxtCno.Text = no
+                       b.CmbCtyp.SelectedIndex = 0
+                       b.BtnCopyOk.PerformClick()
+                       Assert.Equal("1", Screens.Scalar("select count(*) from qrimage where billno = '" & no & "' and length(img) > 0"))
+                   Finally
+                       Assert.True(Srv.fbUPDAquery(m_Constring, "update sysc set sy_qrcode = " & was, "", ""))
+                   End Try
+                   Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Billing_recalls_an_indent_and_shows_the_rates_the_customer_was_billed_at()
+        Ui.Run(Sub()
+                   Dim m = T2.Admin()
+                   Product("S2CR", 10, 20)
+                   Dim no = BillFor("S2CR", "", "", "")
+                   Dim Srv As New DBService.DBService With {.Url = m_URL}
+                   For Each s In {"delete from brindentdet where bi_vno = 9402 and bi_brcod = 'HO'", "delete from brindent where bi_vno = 9402 and bi_brcod = 'HO'",
+                                  "insert into brindent (bi_vno, bi_brcod, bi_dt, bi_flg) values (9402, 'HO', current_date, 'A')",
+                                  "insert into brindentdet (bi_vno, bi_brcod, bi_sno, bi_pmcod, bi_qty) values (9402, 'HO', 1, 'S2CR', 5)"}
+                       Assert.True(Srv.fbUPDAquery(m_Constring, s, "", ""), s)
+                   Next
+                   m.BillingToolStripMenuItem.PerformClick()
+                   Dim b = m.MdiChildren.OfType(Of Billing)().Last()
+                   b.TxtCrCode.Text = "C001"
+                   Screens.Validate(b, "TxtCrCode_Validating")
+                   Answer("9402")
+                   b.BtnIndent.PerformClick()
+                   Assert.Equal("S2CR", b.KtFlex1.get_TextMatrix(1, 1))
+                   Assert.Equal(5.0, Val(b.KtFlex1.get_TextMatrix(1, 3)))
+                   ' F5 on the line shows the rates the customer was billed the product at.
+                   b.KtFlex1.Row = 1
+                   Dim g = b.KtFlex1.Controls.OfType(Of DataGridView)().First()
+                   Dim k = Message.Create(g.Handle, &H100, New IntPtr(Keys.F5), IntPtr.Zero)
+                   If Not g.PreProcessMessage(k) Then g.WindowTarget.OnMessage(k)
+                   Application.DoEvents()
+                   Dim r = CType(b.DgvRate.DataSource, DataTable).Select("BillNo = '" & no & "'").Single()
+                   Assert.Equal(10.0, Val(CStr(r("Rate"))))
+                   Close()
+               End Sub)
+    End Sub
+
 End Class
