@@ -667,6 +667,7 @@ Public Class SalesJobTests
                                           bills = CType(Screens.GridSource(o), DataTable)
                                           o.Close()
                                       End Sub
+                   b.BtnPnlTrnexit.PerformClick()
                    t.Start()
                    b.BtnOut.PerformClick()
                    Assert.NotNull(bills)
