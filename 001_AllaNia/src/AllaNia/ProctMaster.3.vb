@@ -303,12 +303,12 @@ Partial Public Class ProctMaster
         If Not Trim(TxtSup.Text) = "" Then Acdatafn.GetAcmas(Trim(TxtSup.Text), Acdata, DbService1) : Lblsup.Text = Acdata.Acnm
 
 
-        ' These handlers are called directly with no event args, only so they fill their labels
-        ' from the codes just loaded.
-        txtcompany_Validating(Me, Nothing)
-        txtcategory_Validating(Me, Nothing)
-        txtgeneric_Validating(Me, Nothing)
-        TxtSubcat_Validating(Me, Nothing)
+        ' These handlers are called directly, only so they fill their labels from the codes just
+        ' loaded (an unknown code sets Cancel on arguments of their own).
+        txtcompany_Validating(Me, New CancelEventArgs())
+        txtcategory_Validating(Me, New CancelEventArgs())
+        txtgeneric_Validating(Me, New CancelEventArgs())
+        TxtSubcat_Validating(Me, New CancelEventArgs())
 
         ' The MRP label shows the sale rate, not CPM_MRP.
         LblMrp.Text = Txtsrt.Text
