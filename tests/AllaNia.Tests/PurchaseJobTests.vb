@@ -700,6 +700,11 @@ Public Class PurchaseJobTests
                    f.CmdImport.PerformClick()
                    Assert.Empty(CType(f.DgvPend.DataSource, DataTable).Select("BillNo = '" & no & "'"))
                    f.Close()
+                   ' The transfer was written without the stock its save makes at HO: it goes, so that the
+                   ' stock reports see only the GRN's receipt.
+                   For Each s In {"delete from tfrdet where sd_shid in (select sh_id from tfrhead where sh_no = '" & no & "')", "delete from tfrhead where sh_no = '" & no & "'"}
+                       Assert.True(Srv.fbUPDAquery(m_Constring, s, "", ""), s)
+                   Next
                End Sub)
     End Sub
 
