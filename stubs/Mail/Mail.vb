@@ -1,9 +1,10 @@
 ' Stand-in for the mail server the program sends through (Module1's MailSend: SMTP on port 587 with
 ' STARTTLS at m_MailHost, which Mail_Frm takes from the setting MailHost): a small SMTP listener,
 ' started with the web-service stand-in, that keeps each message it receives as a .eml file in the
-' folder ALLANIA_MAILDIR (default /tmp/allania-mail). Its certificate (made once, kept in that
-' folder) is added to Mono's trust store with cert-sync, so that the program's client accepts it,
-' and the ones made before for other folders are taken out of it.
+' folder ALLANIA_MAILDIR (default /tmp/allania-mail). Its certificate is made once for the user and
+' kept beside Mono's user trust store (~/.config/.mono), so that every listener of that user, whatever
+' its mail folder, has the same one; it is added to that store with cert-sync, so that the program's
+' client accepts it, and the ones made before with the same subject are taken out of it.
 Imports System.IO
 Imports System.Net
 Imports System.Net.Security
@@ -42,8 +43,12 @@ Public Module Mail
 
     ''' <summary>The listener's certificate for 127.0.0.1, made on first use and trusted for Mono.</summary>
     Private Function Certificate() As X509Certificate2
-        Dim Pfx As String = Path.Combine(Dir, "smtp.pfx")
+        ' cert-sync --user leaves in the store the certificates it is given and no other, so a
+        ' certificate of each mail folder would put the others' listeners out of trust.
+        Dim Mono As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), ".mono")
+        Dim Pfx As String = Path.Combine(Mono, "allania-smtp.pfx")
         If Not File.Exists(Pfx) Then
+            Directory.CreateDirectory(Mono)
             Using Key As RSA = RSA.Create(2048)
                 Dim Req As New CertificateRequest("CN=127.0.0.1", Key, HashAlgorithmName.SHA256, RSASignaturePadding.Pkcs1)
                 Dim San As New SubjectAlternativeNameBuilder()
@@ -52,23 +57,24 @@ Public Module Mail
                 Req.CertificateExtensions.Add(New X509BasicConstraintsExtension(True, False, 0, False))
                 Using C As X509Certificate2 = Req.CreateSelfSigned(DateTimeOffset.Now.AddDays(-1), DateTimeOffset.Now.AddYears(10))
                     File.WriteAllBytes(Pfx, C.Export(X509ContentType.Pfx))
-                    File.WriteAllText(Path.Combine(Dir, "smtp.pem"), C.ExportCertificatePem())
+                    File.WriteAllText(Path.ChangeExtension(Pfx, "pem"), C.ExportCertificatePem())
                 End Using
             End Using
         End If
         Dim Mine As X509Certificate2 = X509CertificateLoader.LoadPkcs12FromFile(Pfx, Nothing)
         Try
-            ' A listener's certificate made before in another mail folder has the same subject; Mono's
-            ' client would take that one as the issuer and refuse this one, so it leaves the trust store.
-            Dim Trust As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), ".mono", "certs", "Trust")
-            If Directory.Exists(Trust) Then
-                For Each F As String In Directory.GetFiles(Trust, "*.cer")
+            ' A certificate made before with the same subject leaves both stores: in new-certs (the one
+            ' Mono's client reads) its file has this one's name, and cert-sync would neither replace it
+            ' nor keep this one when it takes that one out.
+            For Each Trust As String In {Path.Combine(Mono, "certs", "Trust"), Path.Combine(Mono, "new-certs", "Trust")}
+                If Not Directory.Exists(Trust) Then Continue For
+                For Each F As String In Directory.GetFiles(Trust)
                     Using Old As X509Certificate2 = X509CertificateLoader.LoadCertificateFromFile(F)
                         If Old.Subject = Mine.Subject AndAlso Old.Thumbprint <> Mine.Thumbprint Then File.Delete(F)
                     End Using
                 Next
-            End If
-            Using P As Process = Process.Start(New ProcessStartInfo("cert-sync", "--user " & Path.Combine(Dir, "smtp.pem")) With {.RedirectStandardOutput = True, .UseShellExecute = False})
+            Next
+            Using P As Process = Process.Start(New ProcessStartInfo("cert-sync", "--user " & Path.ChangeExtension(Pfx, "pem")) With {.RedirectStandardOutput = True, .UseShellExecute = False})
                 P.StandardOutput.ReadToEnd()
                 P.WaitForExit()
             End Using
