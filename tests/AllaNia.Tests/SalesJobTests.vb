@@ -150,8 +150,8 @@ Public Class SalesJobTests
                    q.TxtCrCode.Text = "C001"
                    Screens.Validate(q, "TxtCrCode_Validating")
                    T2.Cell(q.KtFlex1, 1, 1, "S2QT")
+                   Assert.StartsWith("ITEM S2QT", q.KtFlex1.TextMatrix(1, 2))
                    T2.Cell(q.KtFlex1, 1, 3, "4")
-                   T2.Call_(q, "Calc_Total")
                    Assert.Equal(60.0, Val(q.LblNet.Text))
                    Ui.CloseModalForms = True
                    Try
@@ -333,6 +333,21 @@ Public Class SalesJobTests
                    Srv.UPDATEEINVOICEKSA(r.Billno, Format(m_Date, "yyyy-MM-dd"), "S2CRN" & r.Billno, "QR", "S2ACK", m_Date, "", 0, "", "", m_Constring)
                    Dim f = Screens.OpenFrom(Of ECRN)(m.Ecrncopy)
                    Assert.Equal("S2CRN" & r.Billno, CStr(Listed(f).Select("ei_irn = 'S2CRN" & r.Billno & "'").Single()("ei_irn")))
+                   Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DC_to_invoice_shows_the_product_typed_into_its_grid_and_totals_the_line()
+        Ui.Run(Sub()
+                   Dim m = T2.Admin()
+                   Product("S2DJ", 11, 20)
+                   Dim f = Screens.OpenFrom(Of DCtoInv)(m.DCToInvoiceToolStripMenuItem)
+                   f.TxtCrCode.Text = "C001"
+                   T2.Cell(f.KtFlex1, 1, 1, "S2DJ")
+                   Assert.StartsWith("ITEM S2DJ", f.KtFlex1.TextMatrix(1, 2))
+                   T2.Cell(f.KtFlex1, 1, 3, "3")
+                   Assert.Equal(33.0, Val(f.LblNet.Text))
                    Close()
                End Sub)
     End Sub
