@@ -370,7 +370,7 @@ Public Class PurchaseJobTests
                    Assert.Contains("To: buyer@ps2.test", mail)
                    Assert.Contains("Subject: INDENT", mail)
                    Assert.Contains("Order9401.pdf", mail)
-                   f.Close()
+                   CloseAll()
                End Sub)
     End Sub
 
