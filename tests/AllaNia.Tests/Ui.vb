@@ -21,6 +21,7 @@ Public NotInheritable Class Ui
     Public Shared SaveAs As String
     ''' <summary>Exceptions that WinForms routed to Application.ThreadException (a form's Load, say).</summary>
     Public Shared ReadOnly Errors As New List(Of Exception)
+    Private Shared ReadOnly SearchSeen As New Dictionary(Of Form, DateTime)
 
     Private Shared Sub EnsureThread()
         If Marshal IsNot Nothing Then Return
@@ -65,6 +66,18 @@ Public NotInheritable Class Ui
             ElseIf CloseModalForms AndAlso f.Modal Then
                 f.Close()
                 Exit For
+            ElseIf TypeOf f Is allaNia.Search_FrmNew AndAlso f.Visible Then
+                ' A search list that no test picks from (a box validated again on a focus change under
+                ' Mono) is closed after a while, so that it fails its test instead of stopping the run.
+                If Not SearchSeen.ContainsKey(f) Then SearchSeen(f) = DateTime.Now
+                If DateTime.Now - SearchSeen(f) > TimeSpan.FromSeconds(15) Then
+                    SearchSeen.Remove(f)
+                    SyncLock Messages
+                        Messages.Add("search list left open: " & f.Text)
+                    End SyncLock
+                    f.Close()
+                    Exit For
+                End If
             End If
         Next
     End Sub
