@@ -217,7 +217,7 @@ Partial Public Class DBService
     ' (saldet, dcsaldet of sql/accounts.Sales.sql; issues, with their value at the selling rate);
     ' the GRN lines (rctdet; receipts), a cancelled GRN's lines taken back out; and as other receipts
     ' and other issues the posted stock adjustments and PDT entries (adjdet, stkentrydet of
-    ' sql/accounts.Purchase.sql), purchase returns (pretdet), sales returns (sretdet) and branch
+    ' sql/accounts.Purchase.sql), purchase returns (pretdet), sales returns (sretdet, cancelled ones left out) and branch
     ' transfers out of @bc and into it (tfrdet, the head's sh_cucod the branch it went to).
     Private Const StockMoves As String = "mv as (" &
         "select sd_pc as cod, sd_dt as dt, sd_no::text as vno, 'Sales' as typ, 0::float8 as rct, 0::float8 as othrct, " &
@@ -237,7 +237,7 @@ Partial Public Class DBService
         "union all select d.rd_pc, d.rd_dt, d.rd_no::text, 'Purchase Return', 0, 0, 0, (d.rd_qty + d.rd_frq) * coalesce(nullif(d.rd_bun, 0), 1), 0 " &
         "from pretdet d join prethead h on h.rh_id = d.rd_rhid where coalesce(h.rh_flg, '') <> 'C' and (@bc = '' or d.rd_brcod = @bc) " &
         "union all select sd_pc, sd_dt, sd_no::text, 'Sales Return', 0, coalesce(sd_qty, 0) + coalesce(sd_frq, 0), 0, 0, 0 " &
-        "from sretdet where coalesce(sd_stid, 0) <> 0 and (@bc = '' or sd_brcod = @bc) " &
+        "from sretdet where coalesce(sd_stid, 0) <> 0 and (@bc = '' or sd_brcod = @bc) and not exists (select 1 from srethead where sh_id = sd_shid and sh_flg = 'C') " &
         "union all select d.sd_pc, d.sd_dt, d.sd_no::text, 'Branch Transfer Out', 0, 0, 0, coalesce(d.sd_qty, 0) + coalesce(d.sd_frq, 0), 0 " &
         "from tfrdet d join tfrhead h on h.sh_id = d.sd_shid where coalesce(d.sd_stid, 0) <> 0 and coalesce(h.sh_flg, '') <> 'C' and (@bc = '' or d.sd_brcod = @bc) " &
         "union all select d.sd_pc, d.sd_dt, d.sd_no::text, 'Branch Transfer In', 0, coalesce(d.sd_qty, 0) + coalesce(d.sd_frq, 0), 0, 0, 0 " &
