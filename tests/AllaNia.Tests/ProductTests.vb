@@ -8,18 +8,6 @@ Public Class ProductTests
         Assert.True(Srv.fbUPDAquery(If(cons, m_Constring), sql, "QUERY_USER", "QUERY_PASSWORD"), sql)
     End Sub
 
-    ''' <summary>A left click (two when twice) at (x, y) of c as the window receives it from the
-    ''' mouse, the pointer moved there first: the focus moves to c on the button's way down, which
-    ''' runs the Validating of the box it leaves, and Mono clicks only when that let it go.</summary>
-    Private Shared Sub Click(c As Control, Optional x As Integer = 5, Optional y As Integer = 5, Optional twice As Boolean = False)
-        Cursor.Position = c.PointToScreen(New Point(x, y))
-        For Each msg In If(twice, {&H201, &H202, &H203, &H202}, {&H201, &H202})
-            Dim m = Message.Create(c.Handle, msg, New IntPtr(If(msg = &H202, 0, 1)), New IntPtr((y << 16) Or x))
-            c.WindowTarget.OnMessage(m)
-        Next
-        Application.DoEvents()
-    End Sub
-
     <Fact>
     Public Sub A_company_is_saved_and_kept_while_a_product_names_it()
         Ui.Run(Sub()

@@ -80,6 +80,32 @@ Public Module Screens
         Application.DoEvents()
     End Sub
 
+    ''' <summary>Leaves box as a user does, with Tab (the box takes the focus first): the form
+    ''' validates it on the focus change. True when the box keeps the focus (its check refused it).</summary>
+    Public Function Leave(box As Control) As Boolean
+        If Not box.Focused Then box.Select()
+        Key(box, Keys.Tab)
+        Return box.Focused
+    End Function
+
+    ''' <summary>A left click (two when twice) at (x, y) of c as the window receives it from the
+    ''' mouse, the pointer moved there first: the focus moves to c on the button's way down, which
+    ''' runs the Validating of the box it leaves, and Mono clicks only when that let it go.</summary>
+    Public Sub Click(c As Control, Optional x As Integer = 5, Optional y As Integer = 5, Optional twice As Boolean = False)
+        Cursor.Position = c.PointToScreen(New Point(x, y))
+        For Each msg In If(twice, {&H201, &H202, &H203, &H202}, {&H201, &H202})
+            Dim m = Message.Create(c.Handle, msg, New IntPtr(If(msg = &H202, 0, 1)), New IntPtr((y << 16) Or x))
+            c.WindowTarget.OnMessage(m)
+        Next
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>A click (or double-click) on cell (row, col) of a grid.</summary>
+    Public Sub ClickCell(g As DataGridView, row As Integer, col As Integer, Optional twice As Boolean = False)
+        Dim r = g.GetCellDisplayRectangle(col, row, False)
+        Click(g, r.X + 5, r.Y + 5, twice)
+    End Sub
+
     ''' <summary>Closes every screen the test opened, so the next test starts from the login.</summary>
     Public Sub CloseAll()
         For Each f In Application.OpenForms.OfType(Of Form)().Where(Function(x) x.GetType().Namespace = "allaNia" AndAlso TypeOf x IsNot allaNia.Mainform).ToList()
