@@ -21,7 +21,7 @@ Public NotInheritable Class Ui
     Public Shared SaveAs As String
     ''' <summary>Exceptions that WinForms routed to Application.ThreadException (a form's Load, say).</summary>
     Public Shared ReadOnly Errors As New List(Of Exception)
-    Private Shared ReadOnly SearchSeen As New Dictionary(Of Form, DateTime)
+    Private Shared ReadOnly SearchSeen As New Dictionary(Of Form, DateTime) ' a search list's or file dialog's first sight
 
     Private Shared Sub EnsureThread()
         If Marshal IsNot Nothing Then Return
@@ -58,6 +58,12 @@ Public NotInheritable Class Ui
                 f.Close()
                 Exit For
             ElseIf SaveAs IsNot Nothing AndAlso f.Modal AndAlso f.Controls.OfType(Of Button)().Any(Function(b) b.Text = "Save") Then
+                ' Mono's file dialog makes thumbnails of the folder's images on a thread that stops
+                ' only when it is done; Save pressed meanwhile deadlocks, so the dialog is answered
+                ' after a while.
+                If Not SearchSeen.ContainsKey(f) Then SearchSeen(f) = DateTime.Now
+                If DateTime.Now - SearchSeen(f) < TimeSpan.FromSeconds(2) Then Exit For
+                SearchSeen.Remove(f)
                 Dim name = f.Controls.OfType(Of ComboBox)().Last(Function(c) c.DropDownStyle <> ComboBoxStyle.DropDownList)
                 name.Text = SaveAs
                 SaveAs = Nothing
