@@ -214,9 +214,9 @@ Partial Public Class RentIssue
             Tq = "NIL"
         End If
         If Len(Trim(Tq)) = 0 Then Tq = "NIL"
-        ' Column 25 of the current KtFlex1 row holds the pack text. KtFlex1_RowColChange reads it
+        ' Column 16 (SPACK) of the current KtFlex1 row holds the pack text. KtFlex1_RowColChange reads it
         ' back into LblPack1.
-        KtFlex1.TextMatrix(KtFlex1.Row, 25) = Tq
+        KtFlex1.TextMatrix(KtFlex1.Row, 16) = Tq
     End Sub
     Private Sub BtnPrint_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BtnPrint.Click
         ' A zero total leaves without saving and sends the user back to the item grid. The check
@@ -461,11 +461,11 @@ Partial Public Class RentIssue
     Private Sub PnlAcMas_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PnlHeader.MouseUp
         drag = False
     End Sub
-    Private Sub KtFlex1_RowColChange(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub KtFlex1_RowColChange(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles KtFlex1.RowColChange
         ' The cursor stays in column 1 until the row has text there, so other columns cannot be
         ' filled before an item is chosen.
         If KtFlex1.Col >= 1 And Len(Trim(RnullS(KtFlex1.TextMatrix(KtFlex1.Row, 1)))) = 0 Then KtFlex1.Col = 1
-        LblPack1.Text = Trim(RnullS(KtFlex1.TextMatrix(KtFlex1.Row, 25)))
+        LblPack1.Text = Trim(RnullS(KtFlex1.TextMatrix(KtFlex1.Row, 16)))
         ' NIL, meaning no usable pack stock, is shown in red. Any other pack text is shown in
         ' green.
         If Trim(LblPack1.Text) = "NIL" Then LblPack1.ForeColor = Color.Red Else LblPack1.ForeColor = Color.Green

@@ -443,15 +443,15 @@ Partial Public Class RentReturn
         drag = False
     End Sub
 
-    Private Sub KtFlex1_RowColChange(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub KtFlex1_RowColChange(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles KtFlex1.RowColChange
 
 
         ' The cursor is held in column 1 until that row has a code.
         If KtFlex1.Col >= 1 And Len(Trim(RnullS(KtFlex1.TextMatrix(KtFlex1.Row, 1)))) = 0 Then
             KtFlex1.Col = 1
         End If
-        LblPack1.Text = Trim(RnullS(KtFlex1.TextMatrix(KtFlex1.Row, 25)))
-        ' Column 25 holds the pack text. "NIL" is shown in red and anything else in green.
+        LblPack1.Text = Trim(RnullS(KtFlex1.TextMatrix(KtFlex1.Row, 16)))
+        ' Column 16 (SPACK) holds the pack text. "NIL" is shown in red and anything else in green.
         If Trim(LblPack1.Text) = "NIL" Then LblPack1.ForeColor = Color.Red Else LblPack1.ForeColor = Color.Green
 
 
