@@ -1,35 +1,44 @@
-Imports System.Reflection
-
 ''' <summary>
-''' Runs the program's start (its Startup event, UnitSel, AppLogin as ADMIN) in this process and
-''' closes the main window: the program must end there, so "ALIVE" is never written.
+''' Runs the program from its entry point, as mono runs allaNia.exe (its application framework raises
+''' Startup and shows UnitSel), on a thread of its own; logs in through UnitSel and AppLogin as ADMIN
+''' and closes the main window: the program must end there, so "ALIVE" is never written.
 ''' </summary>
 Module EndTest
     Sub Main()
-        Dim app = GetType(allaNia.UnitSel).Assembly.GetType("My.MyApplication")
-        app.GetMethod("MyApplication_Startup", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Activator.CreateInstance(app, True), New Object() {Nothing, Nothing})
-        Dim u As New allaNia.UnitSel()
-        u.Show()
-        Until(Function() u.DgvVehicle.Rows.Count > 0)
-        u.cmdSave.PerformClick()
-        Until(Function() u.DgvYear.Rows.Count > 0)
-        u.CmdYok.PerformClick()
-        Until(Function() Application.OpenForms.OfType(Of allaNia.AppLogin)().Any())
-        Dim l = Application.OpenForms.OfType(Of allaNia.AppLogin)().First()
-        l.txtName.Text = "ADMIN"
-        l.txtPassword.Text = "admin"
-        l.CmdYok.PerformClick()
-        Until(Function() Application.OpenForms.OfType(Of allaNia.Mainform)().Any(Function(m) m.Visible))
+        Dim app As New Threading.Thread(Sub() GetType(allaNia.UnitSel).Assembly.EntryPoint.Invoke(Nothing, New Object() {New String() {}}))
+        app.SetApartmentState(Threading.ApartmentState.STA)
+        app.Start()
+        Dim u As allaNia.UnitSel = Nothing
+        Until(Function() [On](Of allaNia.UnitSel)(u))
+        Until(Function() u.Invoke(Function() u.DgvVehicle.Rows.Count > 0))
+        u.Invoke(Sub() u.cmdSave.PerformClick())
+        Until(Function() u.Invoke(Function() u.DgvYear.Rows.Count > 0))
+        u.BeginInvoke(Sub() u.CmdYok.PerformClick())
+        Dim l As allaNia.AppLogin = Nothing
+        Until(Function() [On](Of allaNia.AppLogin)(l))
+        l.Invoke(Sub()
+                     l.txtName.Text = "ADMIN"
+                     l.txtPassword.Text = "admin"
+                 End Sub)
+        l.BeginInvoke(Sub() l.CmdYok.PerformClick())
+        Dim m As allaNia.Mainform = Nothing
+        Until(Function() [On](Of allaNia.Mainform)(m) AndAlso m.Invoke(Function() m.Visible))
         Console.WriteLine("MAIN")
-        Application.OpenForms.OfType(Of allaNia.Mainform)().First().Close()
-        Dim stopAt = DateTime.Now.AddSeconds(5)
-        Do While DateTime.Now < stopAt
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        Loop
+        m.BeginInvoke(Sub() m.Close())
+        If app.Join(5000) Then Environment.Exit(0)
         Console.WriteLine("ALIVE")
         Environment.Exit(3)
     End Sub
+
+    ''' <summary>True once a form of type T is open; f is set to it.</summary>
+    Private Function [On](Of T As Form)(ByRef f As T) As Boolean
+        Try
+            f = Application.OpenForms.OfType(Of T)().FirstOrDefault()
+        Catch ex As InvalidOperationException ' the list changed while it was read from this thread
+            Return False
+        End Try
+        Return f IsNot Nothing AndAlso f.IsHandleCreated
+    End Function
 
     Private Sub Until(cond As Func(Of Boolean))
         Dim stopAt = DateTime.Now.AddSeconds(30)
@@ -38,8 +47,7 @@ Module EndTest
                 Console.WriteLine("TIMEOUT")
                 Environment.Exit(4)
             End If
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
+            Threading.Thread.Sleep(50)
         Loop
     End Sub
 End Module
