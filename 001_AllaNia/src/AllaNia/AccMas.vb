@@ -52,7 +52,7 @@ Public Class AccMas
     End Sub
 
     Private Sub Txtcode_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Txtcode.Validating
-        If CmdExit.Focused Then Exit Sub
+        If ActiveControl Is CmdExit Then Exit Sub
         If Len(Trim(Txtcode.Text)) = 0 Then
             e.Cancel = True
             Exit Sub

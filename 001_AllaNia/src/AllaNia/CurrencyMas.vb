@@ -57,7 +57,7 @@ Public Class CurrencyMas
     End Sub
 
     Private Sub TxtCode_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtCode.Validating
-        If CmdClose.Focused Or BtnSrch.Focused Then Exit Sub
+        If ActiveControl Is CmdClose Or ActiveControl Is BtnSrch Then Exit Sub
         If Val(TxtCode.Text) = 0 Then
             e.Cancel = True
             Exit Sub

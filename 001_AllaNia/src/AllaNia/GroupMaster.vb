@@ -131,7 +131,7 @@ Public Class GroupMaster
 
     Private Sub TxtCode_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtCode.Validating
         ' Moving to Close or search skips the checks, so the form can be left with an empty code.
-        If Cmdexit.Focused Or Button1.Focused Then Exit Sub
+        If ActiveControl Is Cmdexit Or ActiveControl Is Button1 Then Exit Sub
 
         If Len(Trim(TxtCode.Text)) = 0 Then
             e.Cancel = True

@@ -98,7 +98,7 @@ Public Class LoyaltyMas
     End Sub
 
     Private Sub TxtCode_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtCode.Validating
-        If Cmdexit.Focused Then Exit Sub
+        If ActiveControl Is Cmdexit Then Exit Sub
         If Len(Trim(TxtCode.Text)) = 0 Then
             e.Cancel = True
             Exit Sub

@@ -65,7 +65,7 @@ Public Class LoyaltyType
     End Sub
 
     Private Sub TxtCode_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtCode.Validating
-        If Cmdexit.Focused Then Exit Sub
+        If ActiveControl Is Cmdexit Then Exit Sub
         ' A blank number is a new type.
         If Val(TxtCode.Text) = 0 Then
             Editing = False

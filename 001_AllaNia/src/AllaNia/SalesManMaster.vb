@@ -79,7 +79,7 @@ Public Class SalesManMaster
     End Sub
 
     Private Sub TxtCode_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtCode.Validating
-        If CmdClose.Focused Or BtnSrch.Focused Then Exit Sub
+        If ActiveControl Is CmdClose Or ActiveControl Is BtnSrch Then Exit Sub
         If Len(Trim(TxtCode.Text)) = 0 Then
             e.Cancel = True
             Exit Sub

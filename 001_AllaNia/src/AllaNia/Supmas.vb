@@ -59,7 +59,7 @@ Public Class Supmas
 
     ''' <summary>A blank code starts a new supplier; a code of another kind of account is refused.</summary>
     Private Sub Txtcode_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Txtcode.Validating
-        If CmdClose.Focused Or BtnSrch.Focused Then Exit Sub
+        If ActiveControl Is CmdClose Or ActiveControl Is BtnSrch Then Exit Sub
         Acdata = New ClassAcmas
         Editing = False
         CmdDelete.Enabled = False
