@@ -2,25 +2,31 @@ Imports allaNia
 
 ''' <summary>The account masters (issue 14) through the screens Mainform opens, logged in as ADMIN.</summary>
 Public Class MasterTests
+    ''' <summary>Types text into box (it takes the focus first) and leaves it with Tab, as a user does:
+    ''' True when the box keeps the focus (its check refused).</summary>
+    Private Shared Function TypeIn(box As Control, text As String) As Boolean
+        box.Select()
+        box.Text = text
+        Return Leave(box)
+    End Function
+
     <Fact>
     Public Sub A_salesman_is_saved_and_refills_when_its_code_is_entered_again()
         Ui.Run(Sub()
                    Dim m = Ui.Login("ADMIN", "admin")
                    Try
                        Dim f = OpenFrom(Of SalesManMaster)(m.SalesmanMasterToolStripMenuItem1)
-                       f.TxtCode.Text = "T14R"
-                       Assert.False(Validate(f, "TxtCode_Validating"))
+                       Assert.False(TypeIn(f.TxtCode, "T14R"))
                        f.Txtname.Text = "TEST REP"
                        f.TxtShort.Text = "TR"
                        f.TxtPassword.Text = "rp14"
-                       f.CmdSave.PerformClick()
+                       Click(f.CmdSave)
                        Assert.Equal("", f.TxtCode.Text)
                        Dim r = Rows("select rm_nm, rm_sf, rm_password from repmas where rm_cod = 'T14R'")
                        Assert.Equal(1, r.Count)
                        Assert.Equal("TR", Trim(r(0)("rm_sf")))
                        Assert.Equal("rp14", Trim(r(0)("rm_password")))
-                       f.TxtCode.Text = "T14R"
-                       Validate(f, "TxtCode_Validating")
+                       Call TypeIn(f.TxtCode, "T14R")
                        Assert.Equal("TEST REP", f.Txtname.Text)
                        Assert.Equal("TR", f.TxtShort.Text)
                    Finally
@@ -36,13 +42,11 @@ Public Class MasterTests
                    Try
                        Dim f = OpenFrom(Of SalesManMaster)(m.SalesmanMasterToolStripMenuItem1)
                        ' An empty code keeps the focus in the code box.
-                       f.TxtCode.Text = ""
-                       Assert.True(Validate(f, "TxtCode_Validating"))
-                       f.TxtCode.Text = "T14X"
-                       Validate(f, "TxtCode_Validating")
+                       Assert.True(TypeIn(f.TxtCode, ""))
+                       Call TypeIn(f.TxtCode, "T14X")
                        f.Txtname.Text = ""
                        Dim before = Ui.Messages.Count
-                       f.CmdSave.PerformClick()
+                       Click(f.CmdSave)
                        Ui.Until(Function() Ui.Messages.Count > before)
                        ' The message text that the login sets (M_Transalator).
                        Assert.Equal("Invalid entry. Cannot Save", Ui.LastMessage())
@@ -59,10 +63,9 @@ Public Class MasterTests
                    Dim m = Ui.Login("ADMIN", "admin")
                    Try
                        Dim f = OpenFrom(Of NarrationMaster)(m.Narration_Master)
-                       f.TxtCode.Text = "T14N"
-                       Assert.False(Validate(f, "TxtCode_Validating"))
+                       Assert.False(TypeIn(f.TxtCode, "T14N"))
                        f.TxtNarration.Text = "TEST NARRATION"
-                       f.CmdSave.PerformClick()
+                       Click(f.CmdSave)
                        Assert.Equal("TEST NARRATION", Scalar("select nm_nm from narm where nm_cod = 'T14N'"))
                    Finally
                        CloseAll()
@@ -76,12 +79,11 @@ Public Class MasterTests
                    Dim m = Ui.Login("ADMIN", "admin")
                    Try
                        Dim f = OpenFrom(Of CurrencyMas)(m.Currency_Master)
-                       f.TxtCode.Text = "714"
-                       Assert.False(Validate(f, "TxtCode_Validating"))
+                       Assert.False(TypeIn(f.TxtCode, "714"))
                        f.Txtname.Text = "DOLLAR"
                        f.TxtRate.Text = "83.25"
                        f.TxtDecpos.Text = "2"
-                       f.CmdSave.PerformClick()
+                       Click(f.CmdSave)
                        Dim r = Rows("select c_nm, c_rate, c_decpos from currencymas where c_cod = 714")
                        Assert.Equal(1, r.Count)
                        Assert.Equal("DOLLAR", Trim(r(0)("c_nm")))
@@ -99,10 +101,9 @@ Public Class MasterTests
                    Dim m = Ui.Login("ADMIN", "admin")
                    Try
                        Dim f = OpenFrom(Of Location)(m.LocationMasterToolStripMenuItem)
-                       f.TxtCode.Text = "T14L"
-                       Assert.False(Validate(f, "TxtCode_Validating"))
+                       Assert.False(TypeIn(f.TxtCode, "T14L"))
                        f.Txtname.Text = "TEST SHELF"
-                       f.CmdSave.PerformClick()
+                       Click(f.CmdSave)
                        Assert.Equal("TEST SHELF", Scalar("select l_des from location where l_no = 'T14L'"))
                    Finally
                        CloseAll()
@@ -117,24 +118,20 @@ Public Class MasterTests
                    Try
                        Dim f = OpenFrom(Of GroupMaster)(m.Group_Master)
                        For Each g In {New String() {"T14G", "TEST EXPENSES", "T14G"}, New String() {"T14S", "TEST TRAVEL", "T14G"}}
-                           f.TxtCode.Text = g(0)
-                           Assert.False(Validate(f, "TxtCode_Validating"))
+                           Assert.False(TypeIn(f.TxtCode, g(0)))
                            f.Txtname.Text = g(1)
-                           f.TxtUnder.Text = g(2)
-                           Assert.False(Validate(f, "TxtUnder_Validating"))
-                           f.CmdSave.PerformClick()
+                           Assert.False(TypeIn(f.TxtUnder, g(2)))
+                           Click(f.CmdSave)
                        Next
                        Assert.Equal("T14G", Scalar("select gr_und from groupmas where gr_cod = 'T14S'"))
                        Ui.AnswerYes = True
-                       f.TxtCode.Text = "T14G"
-                       Validate(f, "TxtCode_Validating")
+                       Call TypeIn(f.TxtCode, "T14G")
                        Dim before = Ui.Messages.Count
-                       f.CmdDelete.PerformClick()
+                       Click(f.CmdDelete)
                        Assert.Equal(m_MsgCannotDelete, Ui.LastMessage())
                        Assert.Equal(1, Rows("select gr_cod from groupmas where gr_cod = 'T14G'").Count)
-                       f.TxtCode.Text = "T14S"
-                       Validate(f, "TxtCode_Validating")
-                       f.CmdDelete.PerformClick()
+                       Call TypeIn(f.TxtCode, "T14S")
+                       Click(f.CmdDelete)
                        Assert.Equal(0, Rows("select gr_cod from groupmas where gr_cod = 'T14S'").Count)
                    Finally
                        Ui.AnswerYes = False
@@ -153,11 +150,10 @@ Public Class MasterTests
                        f.TxtAddress1.Text = "T14 STREET"
                        f.TxtPlace.Text = "T14 TOWN"
                        f.TxtStno.Text = "REG14"
-                       f.TxtRc.Text = "R01"
-                       Assert.False(Validate(f, "TxtRc_Validating"))
+                       Assert.False(TypeIn(f.TxtRc, "R01"))
                        Assert.Equal("RAVI", Trim(f.LblRc.Text))
                        f.TxtPhone.Text = "5551414"
-                       f.CmdSave.PerformClick()
+                       Click(f.CmdSave)
                        Dim r = Rows("select ac_cod, ac_gc, ac_untyp, ac_maingc, ad_ad1, ad_rc, ad_ph from acmas join acaddress on ad_acid = ac_id where ac_nm = 'T14 CUSTOMER'")
                        Assert.Equal(1, r.Count)
                        Assert.StartsWith("SD", Trim(r(0)("ac_cod")))
@@ -179,16 +175,14 @@ Public Class MasterTests
                    Dim m = Ui.Login("ADMIN", "admin")
                    Try
                        Dim f = OpenFrom(Of Supmas)(m.SupplierMasterToolStripMenuItem)
-                       f.Txtcode.Text = "CASH"
-                       Assert.True(Validate(f, "Txtcode_Validating"))
-                       f.Txtcode.Text = ""
-                       Assert.False(Validate(f, "Txtcode_Validating"))
+                       Assert.True(TypeIn(f.Txtcode, "CASH"))
+                       Assert.False(TypeIn(f.Txtcode, ""))
                        f.TxtName.Text = "T14 SUPPLIER"
                        f.TxtPlace.Text = "T14 PORT"
                        f.TxtAddress1.Text = "T14 DOCK"
                        f.TxtPhone.Text = "5551415"
                        Dim before = Ui.Messages.Count
-                       f.CmdSave.PerformClick()
+                       Click(f.CmdSave)
                        Ui.Until(Function() Ui.Messages.Count > before)
                        Dim r = Rows("select ac_cod, ac_gc, ac_untyp, ad_ad1, ad_ph from acmas join acaddress on ad_acid = ac_id where ac_nm = 'T14 SUPPLIER'")
                        Assert.Equal(1, r.Count)
@@ -211,18 +205,14 @@ Public Class MasterTests
                    Dim Srv As New DBService.DBService With {.Url = m_URL}
                    Try
                        Dim f = OpenFrom(Of AccMas)(m.Account_Master)
-                       f.Txtcode.Text = "T14A"
-                       Assert.False(Validate(f, "Txtcode_Validating"))
+                       Assert.False(TypeIn(f.Txtcode, "T14A"))
                        f.TxtName.Text = "T14 ACCOUNT"
-                       f.TxtGroup.Text = "SD"
-                       Assert.False(Validate(f, "TxtGroup_Validating"))
-                       f.TxtRc.Text = "R01"
-                       Assert.False(Validate(f, "TxtRc_Validating"))
+                       Assert.False(TypeIn(f.TxtGroup, "SD"))
+                       Assert.False(TypeIn(f.TxtRc, "R01"))
                        f.TxtAddress1.Text = "T14 ROAD"
-                       f.CmdSave.PerformClick()
+                       Click(f.CmdSave)
                        Assert.Equal("SD", Scalar("select ac_untyp from acmas where ac_cod = 'T14A'"))
-                       f.Txtcode.Text = "T14A"
-                       Validate(f, "Txtcode_Validating")
+                       Call TypeIn(f.Txtcode, "T14A")
                        Assert.Equal("T14 ACCOUNT", f.TxtName.Text)
                        Assert.Equal("SD", f.TxtGroup.Text)
                        Assert.Equal("R01", f.TxtRc.Text)
@@ -231,7 +221,7 @@ Public Class MasterTests
                        Assert.True(Srv.fbUPDAquery(m_Constring, "insert into ledger (le_vtyp, le_cod, le_amt, le_rem) values ('T14', 'T14A', 1, 'T14 TEST')", "QUERY_USER", "QUERY_PASSWORD"))
                        Ui.AnswerYes = True
                        Dim before = Ui.Messages.Count
-                       f.CmdDelete.PerformClick()
+                       Click(f.CmdDelete)
                        Assert.Equal(m_MsgCannotDelete, Ui.LastMessage())
                        Assert.Equal(1, Rows("select ac_cod from acmas where ac_cod = 'T14A'").Count)
                    Finally
@@ -248,23 +238,20 @@ Public Class MasterTests
                    Dim m = Ui.Login("ADMIN", "admin")
                    Try
                        Dim f = OpenFrom(Of Brmas)(m.Branch_Master)
-                       f.txtcode.Text = "T14B"
-                       Assert.False(Validate(f, "txtcode_Validating"))
+                       Assert.False(TypeIn(f.txtcode, "T14B"))
                        f.txtname.Text = "T14 BRANCH"
                        f.txtaddress1.Text = "T14 AVENUE"
                        f.txtphone.Text = "5551416"
                        f.txtprefx.Text = "T"
-                       f.TxtBunit.Text = "1"
-                       Assert.False(Validate(f, "TxtBunit_Validating"))
-                       f.Btnsave.PerformClick()
+                       Assert.False(TypeIn(f.TxtBunit, "1"))
+                       Click(f.Btnsave)
                        Dim r = Rows("select br_nm, br_ad1, br_ph, br_bunit, br_prefix from brmas where br_cod = 'T14B'")
                        Assert.Equal(1, r.Count)
                        Assert.Equal("T14 BRANCH", Trim(r(0)("br_nm")))
                        Assert.Equal("T14 AVENUE", Trim(r(0)("br_ad1")))
                        Assert.Equal("5551416", Trim(r(0)("br_ph")))
                        Assert.Equal(1, CInt(r(0)("br_bunit")))
-                       f.txtcode.Text = "T14B"
-                       Validate(f, "txtcode_Validating")
+                       Call TypeIn(f.txtcode, "T14B")
                        Assert.Equal("T14 BRANCH", Trim(f.txtname.Text))
                        Assert.Equal("T14 AVENUE", Trim(f.txtaddress1.Text))
                        Assert.Equal("1", Trim(f.TxtBunit.Text))
@@ -281,13 +268,11 @@ Public Class MasterTests
                    Try
                        Dim f = OpenFrom(Of BranchSwap)(m.Brchnge)
                        ' ADMIN works in HO (its user branch): another branch is refused.
-                       f.TxtBranch.Text = "T14NOBR"
-                       Assert.True(Validate(f, "TxtBranch_Validating"))
+                       Assert.True(TypeIn(f.TxtBranch, "T14NOBR"))
                        m_Branchid = -1
-                       f.TxtBranch.Text = "HO"
-                       Assert.False(Validate(f, "TxtBranch_Validating"))
+                       Assert.False(TypeIn(f.TxtBranch, "HO"))
                        Assert.Equal("HEAD OFFICE", Trim(f.LblBranch.Text))
-                       f.BtnOk.PerformClick()
+                       Click(f.BtnOk)
                        Assert.Equal("HO", m_BranchCode)
                        Assert.Equal(CInt(Scalar("select br_id from brmas where br_cod = 'HO'")), CInt(m_Branchid))
                    Finally
@@ -302,11 +287,10 @@ Public Class MasterTests
                    Dim m = Ui.Login("ADMIN", "admin")
                    Try
                        Dim f = OpenFrom(Of ProfitCentre)(m.Profit_Centre)
-                       f.TxtCode.Text = "T14P"
-                       Assert.False(Validate(f, "TxtCode_Validating"))
+                       Assert.False(TypeIn(f.TxtCode, "T14P"))
                        f.Txtname.Text = "T14 CENTRE"
                        f.TxtSeqno.Text = "14"
-                       f.CmdSave.PerformClick()
+                       Click(f.CmdSave)
                        Dim r = Rows("select pr_nm, pr_sn from profit where pr_cod = 'T14P'")
                        Assert.Equal(1, r.Count)
                        Assert.Equal("T14 CENTRE", Trim(r(0)("pr_nm")))
@@ -323,11 +307,10 @@ Public Class MasterTests
                    Dim m = Ui.Login("ADMIN", "admin")
                    Try
                        Dim f = OpenFrom(Of BunitMas)(m.BusinessUnitToolStripMenuItem)
-                       f.TxtCode.Text = "714"
-                       Assert.False(Validate(f, "TxtCode_Validating"))
+                       Assert.False(TypeIn(f.TxtCode, "714"))
                        f.Txtname.Text = "T14 UNIT"
                        f.TxtAddress1.Text = "T14 PARK"
-                       f.CmdSave.PerformClick()
+                       Click(f.CmdSave)
                        Dim r = Rows("select bu_nm, bu_ad1 from bunit where bu_cod = 714")
                        Assert.Equal(1, r.Count)
                        Assert.Equal("T14 UNIT", Trim(r(0)("bu_nm")))
@@ -344,11 +327,10 @@ Public Class MasterTests
                    Dim m = Ui.Login("ADMIN", "admin")
                    Try
                        Dim f = OpenFrom(Of DispatchMaster)(m.DeliveryMasterToolStripMenuItem)
-                       f.TxtCode.Text = "T14D"
-                       Assert.False(Validate(f, "TxtCode_Validating"))
+                       Assert.False(TypeIn(f.TxtCode, "T14D"))
                        f.Txtname.Text = "T14 RIDER"
                        f.TxtMobile.Text = "5551417"
-                       f.CmdSave.PerformClick()
+                       Click(f.CmdSave)
                        Dim r = Rows("select dm_nm, dm_mob from delmas where dm_cod = 'T14D'")
                        Assert.Equal(1, r.Count)
                        Assert.Equal("T14 RIDER", Trim(r(0)("dm_nm")))
@@ -367,15 +349,15 @@ Public Class MasterTests
                        Dim codes = Function(dt As DataTable) dt.Rows.Cast(Of DataRow)().Select(Function(r) Trim(CStr(r("Code")))).OrderBy(Function(x) x).ToList()
                        Dim want = Function(where As String) Rows("select ac_cod from acmas" & where).Cast(Of DataRow)().Select(Function(r) Trim(CStr(r(0)))).OrderBy(Function(x) x).ToList()
                        Dim a = OpenFrom(Of Aclist)(m.Aclist)
-                       a.BtnOk.PerformClick()
+                       Click(a.BtnOk)
                        Assert.Equal(want(""), codes(CType(a.GridControl1.DataSource, DataTable)))
                        Dim c = OpenFrom(Of Cuslist)(m.CustomerListToolStripMenuItem)
-                       c.BtnOk.PerformClick()
+                       Click(c.BtnOk)
                        Dim cs = codes(CType(c.GridControl1.DataSource, DataTable))
                        Assert.Contains("C001", cs)
                        Assert.Equal(want(" where ac_untyp = 'SD'"), cs)
                        Dim s = OpenFrom(Of Suplist)(m.SupplierListToolStripMenuItem)
-                       s.BtnOk.PerformClick()
+                       Click(s.BtnOk)
                        Dim ss = codes(CType(s.GridControl1.DataSource, DataTable))
                        Assert.Contains("S001", ss)
                        Assert.Equal(want(" where ac_untyp = 'SC'"), ss)
@@ -403,7 +385,7 @@ Public Class MasterTests
                                                  Key(s.GridControl1.Controls.OfType(Of DataGridView)().First(), Keys.Enter)
                                              End Sub
                        pick.Start()
-                       f.BtnSrch.PerformClick()
+                       Click(f.BtnSrch)
                        Ui.Until(Function() picked IsNot Nothing AndAlso Ui.Open(Of Search_FrmNew)() Is Nothing, 20)
                        Application.DoEvents()
                        Assert.Equal(picked, f.TxtCode.Text.Trim())

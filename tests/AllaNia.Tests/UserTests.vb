@@ -2,6 +2,14 @@ Imports allaNia
 
 ''' <summary>Users, rights and settings (issue 26) through the screens Mainform opens.</summary>
 Public Class UserTests
+    ''' <summary>Types text into box (it takes the focus first) and leaves it with Tab, as a user does:
+    ''' True when the box keeps the focus (its check refused).</summary>
+    Private Shared Function TypeIn(box As Control, text As String) As Boolean
+        box.Select()
+        box.Text = text
+        Return Leave(box)
+    End Function
+
     Private Shared Sub Exec(sql As String)
         Dim Srv As New DBService.DBService With {.Url = m_URL}
         Assert.True(Srv.fbUPDAquery(m_Constring, sql, "QUERY_USER", "QUERY_PASSWORD"), sql)
@@ -11,25 +19,30 @@ Public Class UserTests
         Return parent.Cast(Of TreeNode)().First(Function(n) Trim(n.Text) = text)
     End Function
 
+    ''' <summary>A click on the node's check box (the node scrolled into sight first).</summary>
+    Private Shared Sub Tick(n As TreeNode)
+        n.EnsureVisible()
+        Click(n.TreeView, n.Bounds.X - 8, n.Bounds.Y + n.Bounds.Height \ 2)
+    End Sub
+
     <Fact>
     Public Sub A_user_saved_with_rights_logs_in_and_sees_only_those_menus()
         Ui.Run(Sub()
                    Dim m = Ui.Login("ADMIN", "admin")
                    Try
                        Dim f = OpenFrom(Of UserMas)(m.UserAdminToolStripMenuItem)
-                       f.txtName.Text = "T26CASHIER"
-                       Assert.False(Validate(f, "txtName_Validating"))
+                       Assert.False(TypeIn(f.txtName, "T26CASHIER"))
                        f.txtPswd.Text = "cash1"
                        f.txtRetypePswd.Text = "cash1"
                        f.txtBranch.Text = "HO"
                        f.CmbTyp.SelectedIndex = 2
                        f.TxtBackdays.Text = "3"
                        Dim acc = Node(f.TrvMenu.Nodes(0).Nodes, "Account Master")
-                       acc.Checked = True
+                       Tick(acc)
                        Assert.True(acc.Nodes(2).Checked)
-                       acc.Nodes(2).Checked = False
-                       Node(f.TrvMenu.Nodes(3).Nodes, "Ledger Closing").Checked = True
-                       f.cmdSave.PerformClick()
+                       Tick(acc.Nodes(2))
+                       Tick(Node(f.TrvMenu.Nodes(3).Nodes, "Ledger Closing"))
+                       Click(f.cmdSave)
                        Dim u = Rows("select usr_typ, usr_sbrcode, usr_backdays from tbluser where usr_susername = 'T26CASHIER'")
                        Assert.Equal(1, u.Count)
                        Assert.Equal(2, CInt(u(0)("usr_typ")))
@@ -64,14 +77,12 @@ Public Class UserTests
                    Dim m = Ui.Login("ADMIN", "admin")
                    Try
                        Dim f = OpenFrom(Of UserMas)(m.UserAdminToolStripMenuItem)
-                       f.txtName.Text = ""
-                       Assert.True(Validate(f, "txtName_Validating"))
-                       f.txtName.Text = "T26TYPO"
-                       Validate(f, "txtName_Validating")
+                       Assert.True(TypeIn(f.txtName, ""))
+                       Call TypeIn(f.txtName, "T26TYPO")
                        f.txtPswd.Text = "one1"
                        f.txtRetypePswd.Text = "one2"
                        Dim before = Ui.Messages.Count
-                       f.cmdSave.PerformClick()
+                       Click(f.cmdSave)
                        Ui.Until(Function() Ui.Messages.Count > before)
                        Assert.Equal("Password Mismatch", Ui.LastMessage())
                        Assert.Equal(0, Rows("select usr_susername from tbluser where usr_susername = 'T26TYPO'").Count)
@@ -96,12 +107,12 @@ Public Class UserTests
                        f.txtPswd.Text = "clerk2"
                        f.txtRetypePswd.Text = "clerk2"
                        Dim before = Ui.Messages.Count
-                       f.CmdSave.PerformClick()
+                       Click(f.CmdSave)
                        Ui.Until(Function() Ui.Messages.Count > before)
                        Assert.Equal("Invalid User Credintial", Ui.LastMessage())
                        Assert.False(f.IsDisposed)
                        f.txtOldPswd.Text = "clerk"
-                       f.CmdSave.PerformClick()
+                       Click(f.CmdSave)
                        Assert.True(f.IsDisposed)
                        m = Ui.Login("T26PW", "clerk2")
                        Assert.Equal("T26PW", m_LogedinUser)
@@ -119,15 +130,14 @@ Public Class UserTests
                        Dim f = OpenFrom(Of Macid)(m.MacidSettingToolStripMenuItem)
                        TypeCell(f.DgvMac, f.DgvMac.Rows.Count - 1, "M_ID", "T26-PC-ONE")
                        TypeCell(f.DgvMac, f.DgvMac.Rows.Count - 1, "M_ID", "T26-PC-TWO")
-                       f.CmdSave.PerformClick()
+                       Click(f.CmdSave)
                        Assert.Equal(2, Rows("select m_id from mactbl where m_id like 'T26-PC-%'").Count)
                        f = OpenFrom(Of Macid)(m.MacidSettingToolStripMenuItem)
-                       ' The row selected and Delete pressed, as the grid takes the key.
+                       ' The row selected by a click on its header and Delete pressed, as the grid takes the key.
                        Dim one = f.DgvMac.Rows.Cast(Of DataGridViewRow)().First(Function(r) Trim(RnullS(r.Cells("M_ID").Value)) = "T26-PC-ONE")
-                       f.DgvMac.CurrentCell = one.Cells("M_ID")
-                       one.Selected = True
+                       ClickCell(f.DgvMac, one.Index, -1)
                        Key(f.DgvMac, Keys.Delete)
-                       f.CmdSave.PerformClick()
+                       Click(f.CmdSave)
                        Dim left = Rows("select m_id from mactbl where m_id like 'T26-PC-%'")
                        Assert.Equal(1, left.Count)
                        Assert.Equal("T26-PC-TWO", Trim(left(0)("m_id")))
@@ -150,7 +160,7 @@ Public Class UserTests
                        [end] = f.DtpAcEndDate.Value
                        f.DtpAcStartDate.Value = New Date(2026, 5, 1)
                        f.DtpAcEndDate.Value = New Date(2026, 12, 30)
-                       f.CmdSave.PerformClick()
+                       Click(f.CmdSave)
                        Dim r = Rows("select sy_aclsd, sy_acled from sysc")
                        Assert.Equal(New Date(2026, 5, 1), CDate(r(0)("sy_aclsd")).Date)
                        Assert.Equal(New Date(2026, 12, 30), CDate(r(0)("sy_acled")).Date)
@@ -161,7 +171,7 @@ Public Class UserTests
                            Dim g = OpenFrom(Of ENTRYPERIOD)(m.Entryperioset)
                            g.DtpAcStartDate.Value = start
                            g.DtpAcEndDate.Value = [end]
-                           g.CmdSave.PerformClick()
+                           Click(g.CmdSave)
                            CloseAll()
                        End If
                    End Try
@@ -179,7 +189,7 @@ Public Class UserTests
                        Dim f = OpenFrom(Of Settings)(m.Settings)
                        days = f.TxtBackdays.Text
                        f.TxtBackdays.Text = "7"
-                       f.CmdSave.PerformClick()
+                       Click(f.CmdSave)
                        Assert.Equal(7, CInt(Scalar("select sy_backdays from sysc")))
                        Assert.Equal(7, CInt(m_Sysc.Backdays))
                    Finally
@@ -187,7 +197,7 @@ Public Class UserTests
                        If days IsNot Nothing Then
                            Dim g = OpenFrom(Of Settings)(m.Settings)
                            g.TxtBackdays.Text = days
-                           g.CmdSave.PerformClick()
+                           Click(g.CmdSave)
                            CloseAll()
                        End If
                    End Try
@@ -213,13 +223,13 @@ Public Class UserTests
                        f.CmbVouRef.SelectedIndex = 1
                        f.CmbSalesSummary.SelectedIndex = 1
                        f.CmbCollectionsummary.SelectedIndex = 1
-                       f.CmdSave.PerformClick()
+                       Click(f.CmdSave)
                        CloseAll()
                        Dim g = OpenFrom(Of Settings)(m.Settings)
                        Assert.Equal("Yes", g.CmbVouRef.Text)
                        Assert.Equal("Yes", g.CmbSalesSummary.Text)
                        Assert.Equal("Yes", g.CmbCollectionsummary.Text)
-                       g.CmdSave.PerformClick()
+                       Click(g.CmdSave)
                        Assert.Equal("1 1 1", Scalar("select concat_ws(' ', sy_vnn, sy_ss, sy_cs) from sysc"))
                    Finally
                        CloseAll()
@@ -234,12 +244,11 @@ Public Class UserTests
                    Dim m = Ui.Login("ADMIN", "admin")
                    Try
                        Dim f = OpenFrom(Of LoyaltyType)(m.LoyaltyTypesToolStripMenuItem)
-                       f.TxtCode.Text = ""
-                       Assert.False(Validate(f, "TxtCode_Validating"))
+                       Assert.False(TypeIn(f.TxtCode, ""))
                        f.Txtname.Text = "T26 GOLD"
                        f.CmbTier.SelectedIndex = 1
                        f.CmbCtyp.SelectedIndex = 2
-                       f.CmdSave.PerformClick()
+                       Click(f.CmdSave)
                        Dim r = Rows("select lt_id, lt_ttyp, lt_ctyp from loyaltytype where lt_nm = 'T26 GOLD'")
                        Assert.Equal(1, r.Count)
                        Assert.True(CInt(r(0)("lt_id")) > 0)
@@ -257,22 +266,19 @@ Public Class UserTests
                    Dim m = Ui.Login("ADMIN", "admin")
                    Try
                        Dim f = OpenFrom(Of LoyaltyMas)(m.LoyaltyMasterToolStripMenuItem)
-                       f.TxtCode.Text = "T26L001"
-                       Assert.False(Validate(f, "TxtCode_Validating"))
+                       Assert.False(TypeIn(f.TxtCode, "T26L001"))
                        f.Txtname.Text = "T26 RAVI"
                        f.TxtMobile.Text = "5552626"
                        f.TxtUid.Text = "T26CARD1"
-                       f.TxtBranch.Text = "HO"
-                       Assert.False(Validate(f, "TxtBranch_Validating"))
-                       f.CmdSave.PerformClick()
+                       Assert.False(TypeIn(f.TxtBranch, "HO"))
+                       Click(f.CmdSave)
                        Dim r = Rows("select lm_nm, lm_mobile, lm_uid, lm_brcod, lm_crusr from loyaltymas where lm_cod = 'T26L001'")
                        Assert.Equal(1, r.Count)
                        Assert.Equal("T26 RAVI", Trim(r(0)("lm_nm")))
                        Assert.Equal("5552626", Trim(r(0)("lm_mobile")))
                        Assert.Equal("T26CARD1", Trim(r(0)("lm_uid")))
                        Assert.Equal("ADMIN", Trim(r(0)("lm_crusr")))
-                       f.TxtCode.Text = "T26L001"
-                       Validate(f, "TxtCode_Validating")
+                       Call TypeIn(f.TxtCode, "T26L001")
                        Assert.Equal("T26 RAVI", f.Txtname.Text)
                        Assert.Equal("5552626", f.TxtMobile.Text)
                    Finally
@@ -290,7 +296,7 @@ Public Class UserTests
                        Dim f = OpenFrom(Of Loyaltylist)(m.LoyaltyMasterListToolStripMenuItem)
                        f.MskDtf.Value = New Date(2026, 10, 26)
                        f.MskDtt.Value = New Date(2026, 10, 26)
-                       f.BtnOk.PerformClick()
+                       Click(f.BtnOk)
                        Dim dt = CType(GridSource(f), DataTable)
                        Assert.True(dt.Rows.Cast(Of DataRow)().Any(Function(r) r.ItemArray.Any(Function(v) Trim(v.ToString()) = "T26L900")))
                    Finally
@@ -309,9 +315,8 @@ Public Class UserTests
                        Dim f = OpenFrom(Of LoyaltyReport)(m.LoyaltyReportToolStripMenuItem)
                        f.MskDtf.Value = New Date(2026, 9, 27)
                        f.MskDtt.Value = New Date(2026, 9, 28)
-                       f.TxtBranch.Text = "HO"
-                       Assert.False(Validate(f, "TxtBranch_Validating"))
-                       f.BtnOk.PerformClick()
+                       Assert.False(TypeIn(f.TxtBranch, "HO"))
+                       Click(f.BtnOk)
                        Dim mine = CType(GridSource(f), DataTable).Rows.Cast(Of DataRow)().Where(Function(r) Trim(r("Code").ToString()) = "T26L951").ToList()
                        Assert.Equal(2, mine.Count)
                        Assert.Equal(40.0, mine.Sum(Function(r) CDbl(r("Points"))))
@@ -331,7 +336,7 @@ Public Class UserTests
                        Exec("insert into points (p_lmcod, p_dt, p_billno, p_brcod, p_pointamt, p_trn) values ('T26L952', '2026-08-27', 'T26B3', 'HO', 50, 1), ('T26L952', '2026-08-28', 'T26B4', 'HO', 20, -1), ('T26L952', '2026-08-30', 'T26B5', 'HO', 9, 1)")
                        Dim f = OpenFrom(Of LoyaltySummary)(m.LoyaltySumaryToolStripMenuItem)
                        f.MskDtt.Value = New Date(2026, 8, 28)
-                       f.BtnOk.PerformClick()
+                       Click(f.BtnOk)
                        Dim mine = CType(GridSource(f), DataTable).Rows.Cast(Of DataRow)().Single(Function(r) Trim(r("Code").ToString()) = "T26L952")
                        Assert.Equal(50.0, CDbl(mine("Points")))
                        Assert.Equal(20.0, CDbl(mine("Redeemed")))
