@@ -910,7 +910,7 @@ eventexitsub:
     End Sub
 
     Private Sub TxtFrom_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
-        If BtnAdd.Focused = True Or BtnEdit.Focused = True Or BtnExit.Focused = True Or txtBranch.Focused = True Then
+        If ActiveControl Is BtnAdd Or ActiveControl Is BtnEdit Or ActiveControl Is BtnExit Or ActiveControl Is txtBranch Then
             Exit Sub
         End If
         JOBDataFn.GetJobmas(Trim(TxtJobNo.Text), Trim(txtBranch.Text), JOBData)
@@ -950,7 +950,7 @@ eventexitsub:
     Private Sub TxtRc_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtRc.Validating
         With RepdataFn
             ' This is skipped while Exit has focus, so an invalid code cannot block closing.
-            If BtnExit.Focused = True Then
+            If ActiveControl Is BtnExit Then
                 Exit Sub
             End If
             .GetRepMas(TxtRc.Text, Repdata)
@@ -972,7 +972,7 @@ eventexitsub:
 
     Private Sub TxtCucod_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtCucod.Validating
         Try
-            If BtnExit.Focused = True Then
+            If ActiveControl Is BtnExit Then
                 Exit Sub
             End If
             With Cusdatafn
@@ -1019,7 +1019,7 @@ eventexitsub:
     End Sub
     Private Sub TxtJobCod_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtJobCod.Validating
         Try
-            If BtnExit.Focused = True Then
+            If ActiveControl Is BtnExit Then
                 Exit Sub
             End If
             ' This uses stock id 0 and m_BranchCode, not the branch typed on this form.

@@ -17,7 +17,7 @@ Partial Public Class BRJVMCRXgrid
         Try
             ' Leaving through Exit or Close skips the check, so the form can be left with this
             ' field blank.
-            If CmdExit.Focused Or BtnHeaderClose.Focused Then Exit Sub
+            If ActiveControl Is CmdExit Or ActiveControl Is BtnHeaderClose Then Exit Sub
             If Len(Trim(TxtCode.Text)) = 0 Then e.Cancel = True : Exit Sub
             AcdataFn.GetAcmas(Trim(TxtCode.Text), Acdata, DbService1)
             If Not Acdata.AcExists Then e.Cancel = True : Exit Sub
@@ -44,7 +44,7 @@ Partial Public Class BRJVMCRXgrid
         Try
             ' Leaving through Exit or Close skips the check, so the form can be left with this
             ' field blank.
-            If CmdExit.Focused Or BtnHeaderClose.Focused Then Exit Sub
+            If ActiveControl Is CmdExit Or ActiveControl Is BtnHeaderClose Then Exit Sub
             If Len(Trim(TxtBc.Text)) = 0 Then e.Cancel = True : Exit Sub
             BrdataFn.GetBrmas(Trim(TxtBc.Text), Brdata, DbService1)
             If Not Brdata.BrExists Then e.Cancel = True : Exit Sub
@@ -430,7 +430,7 @@ Partial Public Class BRJVMCRXgrid
         Try
             ' When Exit or the close button has focus, all checks are skipped so the form can
             ' still be left.
-            If CmdExit.Focused Or BtnHeaderClose.Focused Then
+            If ActiveControl Is CmdExit Or ActiveControl Is BtnHeaderClose Then
                 Exit Sub
             End If
             If Len(Trim(Txtvou.Text)) = 0 Then
@@ -476,7 +476,7 @@ Partial Public Class BRJVMCRXgrid
 
     Private Sub dtpdt_Validating(sender As Object, e As CancelEventArgs) Handles dtpdt.Validating
         Try
-            If CmdExit.Focused Or BtnHeaderClose.Focused Then
+            If ActiveControl Is CmdExit Or ActiveControl Is BtnHeaderClose Then
                 Exit Sub
             End If
 

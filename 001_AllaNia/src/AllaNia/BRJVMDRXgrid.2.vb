@@ -99,7 +99,7 @@ Partial Public Class BRJVMDRXgrid
         Try
             ' Leaving through Exit or Close skips the check, so the form can be left with this
             ' field blank.
-            If CmdExit.Focused Or BtnHeaderClose.Focused Then Exit Sub
+            If ActiveControl Is CmdExit Or ActiveControl Is BtnHeaderClose Then Exit Sub
             If Len(Trim(TxtCode.Text)) = 0 Then e.Cancel = True : Exit Sub
             AcdataFn.GetAcmas(Trim(TxtCode.Text), Acdata, DbService1)
             If Not Acdata.AcExists Then e.Cancel = True : Exit Sub
@@ -126,7 +126,7 @@ Partial Public Class BRJVMDRXgrid
         Try
             ' Leaving through Exit or Close skips the check, so the form can be left with this
             ' field blank.
-            If CmdExit.Focused Or BtnHeaderClose.Focused Then Exit Sub
+            If ActiveControl Is CmdExit Or ActiveControl Is BtnHeaderClose Then Exit Sub
             If Len(Trim(TxtBc.Text)) = 0 Then e.Cancel = True : Exit Sub
             BrdataFn.GetBrmas(Trim(TxtBc.Text), Brdata, DbService1)
             If Not Brdata.BrExists Then e.Cancel = True : Exit Sub

@@ -256,7 +256,7 @@ Partial Public Class BRJVMDRXgrid
         Try
             ' When Exit or the close button has focus, all checks are skipped so the form can
             ' still be left.
-            If CmdExit.Focused Or BtnHeaderClose.Focused Then
+            If ActiveControl Is CmdExit Or ActiveControl Is BtnHeaderClose Then
                 Exit Sub
             End If
             If Len(Trim(Txtvou.Text)) = 0 Then
@@ -302,7 +302,7 @@ Partial Public Class BRJVMDRXgrid
 
     Private Sub dtpdt_Validating(sender As Object, e As CancelEventArgs) Handles dtpdt.Validating
         Try
-            If CmdExit.Focused Or BtnHeaderClose.Focused Then
+            If ActiveControl Is CmdExit Or ActiveControl Is BtnHeaderClose Then
                 Exit Sub
             End If
 

@@ -355,7 +355,7 @@ ext:
         Try
             ' Validation is skipped when an exit button has focus, so the form can close even with
             ' an invalid entry.
-            If (CmdExit.Focused = True) Or (BtnHeaderClose.Focused) Then
+            If (ActiveControl Is CmdExit) Or (ActiveControl Is BtnHeaderClose) Then
                 Exit Sub
             End If
             If Len(Trim(Txtvou.Text)) = 0 Then e.Cancel = True : Exit Sub
@@ -395,7 +395,7 @@ ext:
 
     Private Sub dtpdt_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles dtpdt.Validating
         Try
-            If (CmdExit.Focused = True) Or (BtnHeaderClose.Focused) Then
+            If (ActiveControl Is CmdExit) Or (ActiveControl Is BtnHeaderClose) Then
                 Exit Sub
             End If
             ' The date must lie in the accounting period, then in the entry window, and then in

@@ -77,7 +77,7 @@ Partial Public Class BRMCRVOUXgrid
         Try
             ' Leaving through Exit or Close skips the check, so the form can be left with a blank
             ' or unknown code.
-            If CmdExit.Focused Or BtnHeaderClose.Focused Then Exit Sub
+            If ActiveControl Is CmdExit Or ActiveControl Is BtnHeaderClose Then Exit Sub
             If Len(Trim(TxtCode.Text)) = 0 Then e.Cancel = True : Exit Sub
             AcdataFn.GetAcmas(Trim(TxtCode.Text), Acdata, DbService1)
             ' An unknown code cancels validation and keeps focus in the box.
@@ -105,7 +105,7 @@ Partial Public Class BRMCRVOUXgrid
 
     Private Sub TxtBc_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtBc.Validating
         Try
-            If CmdExit.Focused Or BtnHeaderClose.Focused Then Exit Sub
+            If ActiveControl Is CmdExit Or ActiveControl Is BtnHeaderClose Then Exit Sub
             If Len(Trim(TxtBc.Text)) = 0 Then e.Cancel = True : Exit Sub
             BrdataFn.GetBrmas(Trim(TxtBc.Text), Brdata, DbService1)
             If Brdata.BrExists = False Then e.Cancel = True : Exit Sub

@@ -213,7 +213,7 @@ Partial Public Class BRMCRVOUXgrid
         Try
             ' Validation is skipped while Exit or Close has focus, so the form can still be left
             ' with an invalid value.
-            If CmdExit.Focused Or BtnHeaderClose.Focused Then Return
+            If ActiveControl Is CmdExit Or ActiveControl Is BtnHeaderClose Then Return
 
             If Len(Trim(Txtvou.Text)) = 0 Then
                 e.Cancel = True
@@ -256,7 +256,7 @@ Partial Public Class BRMCRVOUXgrid
     End Sub
     Private Sub dtpdt_Validating(ByVal sender As Object, ByVal e As CancelEventArgs) Handles dtpdt.Validating
         Try
-            If CmdExit.Focused Or BtnHeaderClose.Focused Then Return
+            If ActiveControl Is CmdExit Or ActiveControl Is BtnHeaderClose Then Return
 
 
             ' The date must fall inside both the accounting year and the entry window.

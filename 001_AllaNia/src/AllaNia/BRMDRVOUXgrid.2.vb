@@ -89,7 +89,7 @@ Partial Public Class BRMDRVOUXgrid
         Try
             ' Validation is skipped while Exit or Close has focus, so the form can close with
             ' empty fields.
-            If CmdExit.Focused Or BtnHeaderClose.Focused Then Exit Sub
+            If ActiveControl Is CmdExit Or ActiveControl Is BtnHeaderClose Then Exit Sub
 
             If Len(Trim(TxtCode.Text)) = 0 Then
                 ' Cancelling keeps focus in the field until a code is entered.
@@ -127,7 +127,7 @@ Partial Public Class BRMDRVOUXgrid
 
     Private Sub TxtBc_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtBc.Validating
         Try
-            If CmdExit.Focused Or BtnHeaderClose.Focused Then Exit Sub
+            If ActiveControl Is CmdExit Or ActiveControl Is BtnHeaderClose Then Exit Sub
 
             If Len(Trim(TxtBc.Text)) = 0 Then
                 e.Cancel = True

@@ -198,7 +198,7 @@ Partial Public Class BRMDRVOUXgrid
         Try
             ' Validation is skipped while an exit button has focus, so the form can still be
             ' closed.
-            If CmdExit.Focused Or BtnHeaderClose.Focused Then Return
+            If ActiveControl Is CmdExit Or ActiveControl Is BtnHeaderClose Then Return
             If Len(Trim(Txtvou.Text)) = 0 Then
 
                 e.Cancel = True
@@ -240,7 +240,7 @@ Partial Public Class BRMDRVOUXgrid
 
     Private Sub dtpdt_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles dtpdt.Validating
         Try
-            If CmdExit.Focused Or BtnHeaderClose.Focused Then Return
+            If ActiveControl Is CmdExit Or ActiveControl Is BtnHeaderClose Then Return
             ' The date must pass three checks in turn: the accounting year, then the entry window,
             ' then the back-days window.
             If dtpdt.Value < m_Sysc.AcStartDate Or dtpdt.Value > m_Sysc.AcEndDate Then

@@ -124,7 +124,7 @@ Partial Public Class BRPDCINXgrid
         Try
             ' Validation is skipped when Exit or Close has focus, so the form can be left with an
             ' invalid value.
-            If CmdExit.Focused Or BtnHeaderClose.Focused Then Exit Sub
+            If ActiveControl Is CmdExit Or ActiveControl Is BtnHeaderClose Then Exit Sub
 
             If Len(Trim(TxtCode.Text)) = 0 Then
                 e.Cancel = True
@@ -175,7 +175,7 @@ Partial Public Class BRPDCINXgrid
     Private Sub TxtBc_Validating(sender As Object, e As CancelEventArgs) Handles TxtBc.Validating
 
         Try
-            If CmdExit.Focused Or BtnHeaderClose.Focused Then Exit Sub
+            If ActiveControl Is CmdExit Or ActiveControl Is BtnHeaderClose Then Exit Sub
 
             If Len(Trim(TxtBc.Text)) = 0 Then
                 e.Cancel = True

@@ -366,7 +366,7 @@ l1:
         Try
             ' Validation is skipped while Exit or Close has focus so the user can always leave the
             ' form.
-            If CmdExit.Focused = True Or BtnHeaderClose.Focused = True Then
+            If ActiveControl Is CmdExit Or ActiveControl Is BtnHeaderClose Then
                 Exit Sub
             End If
             If Len(Trim(Txtvou.Text)) = 0 Then
@@ -409,7 +409,7 @@ l1:
     End Sub
     Private Sub dtpdt_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
         Try
-            If CmdExit.Focused = True Or BtnHeaderClose.Focused = True Then
+            If ActiveControl Is CmdExit Or ActiveControl Is BtnHeaderClose Then
                 Exit Sub
             End If
             ' The date must lie within the accounting year and also within the entry window.

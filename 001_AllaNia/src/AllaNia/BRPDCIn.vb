@@ -137,7 +137,7 @@ Partial Public Class BRPDCIn
 
             ' Validation is skipped while Exit or Close has focus, so the form can be left with an
             ' empty or invalid field.
-            If CmdExit.Focused Or BtnHeaderClose.Focused Then Exit Sub
+            If ActiveControl Is CmdExit Or ActiveControl Is BtnHeaderClose Then Exit Sub
             If Len(Trim(TxtCode.Text)) = 0 Then
                 e.Cancel = True
                 Exit Sub
@@ -182,7 +182,7 @@ Partial Public Class BRPDCIn
 
         Try
 
-            If CmdExit.Focused Or BtnHeaderClose.Focused Then Exit Sub
+            If ActiveControl Is CmdExit Or ActiveControl Is BtnHeaderClose Then Exit Sub
             If Len(Trim(TxtBc.Text)) = 0 Then
                 e.Cancel = True
                 Exit Sub

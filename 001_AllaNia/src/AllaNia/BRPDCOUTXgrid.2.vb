@@ -105,7 +105,7 @@ Partial Public Class BRPDCOUTXgrid
         Try
             ' Validation is skipped when Exit or Close has focus, so the form can be left with
             ' this field blank or invalid.
-            If CmdExit.Focused Or BtnHeaderClose.Focused Then Exit Sub
+            If ActiveControl Is CmdExit Or ActiveControl Is BtnHeaderClose Then Exit Sub
             If Len(Trim(TxtCode.Text)) = 0 Then e.Cancel = True : Exit Sub
             AcdataFn.GetAcmas(Trim(TxtCode.Text), Acdata, DbService1)
             If Acdata.AcExists = False Then e.Cancel = True : Exit Sub
@@ -135,7 +135,7 @@ Partial Public Class BRPDCOUTXgrid
         Try
             ' Validation is skipped when Exit or Close has focus, so the form can be left with
             ' this field blank or invalid.
-            If CmdExit.Focused Or BtnHeaderClose.Focused Then Exit Sub
+            If ActiveControl Is CmdExit Or ActiveControl Is BtnHeaderClose Then Exit Sub
             If Len(Trim(TxtBc.Text)) = 0 Then e.Cancel = True : Exit Sub
             BrdataFn.GetBrmas(Trim(TxtBc.Text), Brdata, DbService1)
             If Brdata.BrExists = False Then e.Cancel = True : Exit Sub

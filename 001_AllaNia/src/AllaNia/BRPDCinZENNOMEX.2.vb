@@ -118,7 +118,7 @@ Partial Public Class BRPDCinZENNOMEX
         Try
             ' Validation is skipped when focus moves to Exit or Close, so the user can leave with
             ' a blank or invalid field.
-            If CmdExit.Focused Or BtnHeaderClose.Focused Then
+            If ActiveControl Is CmdExit Or ActiveControl Is BtnHeaderClose Then
                 Exit Sub
             End If
 
@@ -168,7 +168,7 @@ Partial Public Class BRPDCinZENNOMEX
     Private Sub TxtBc_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtBc.Validating
         Dim sVarTmp As String
         Try
-            If CmdExit.Focused Or BtnHeaderClose.Focused Then
+            If ActiveControl Is CmdExit Or ActiveControl Is BtnHeaderClose Then
                 Exit Sub
             End If
             If Len(Trim(TxtBc.Text)) = 0 Then

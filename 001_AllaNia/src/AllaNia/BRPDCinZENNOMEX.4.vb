@@ -304,7 +304,7 @@ Partial Public Class BRPDCinZENNOMEX
         Try
             ' Validation is skipped while Exit or the header close button has focus, so the form
             ' can still be closed with an invalid entry.
-            If CmdExit.Focused Or BtnHeaderClose.Focused = True Then
+            If ActiveControl Is CmdExit Or ActiveControl Is BtnHeaderClose Then
                 Exit Sub
             End If
             If Len(Trim(Txtvou.Text)) = 0 Then
@@ -352,7 +352,7 @@ Partial Public Class BRPDCinZENNOMEX
     Private Sub dtpdt_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles dtpdt.Validating
         Try
 
-            If CmdExit.Focused Or BtnHeaderClose.Focused = True Then
+            If ActiveControl Is CmdExit Or ActiveControl Is BtnHeaderClose Then
                 Exit Sub
             End If
             ' The date must fall in the financial year first, then in the entry period. Both

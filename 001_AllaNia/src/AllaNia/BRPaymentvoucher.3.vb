@@ -73,7 +73,7 @@ Partial Public Class BRPaymentvoucher
     Private Sub TxtCode_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtCode.Validating
         Try
             ' Leaving by Exit or the close button must not be blocked by an empty or invalid code.
-            If CmdExit.Focused Or BtnHeaderClose.Focused Then Exit Sub
+            If ActiveControl Is CmdExit Or ActiveControl Is BtnHeaderClose Then Exit Sub
             If Len(Trim(TxtCode.Text)) = 0 Then
                 ' Cancelling keeps focus in the box until a valid code is entered.
                 e.Cancel = True
@@ -119,7 +119,7 @@ Partial Public Class BRPaymentvoucher
         Try
             ' Leaving by Exit or the close button must not be blocked by an empty or invalid
             ' branch.
-            If CmdExit.Focused Or BtnHeaderClose.Focused Then Exit Sub
+            If ActiveControl Is CmdExit Or ActiveControl Is BtnHeaderClose Then Exit Sub
             If Len(Trim(TxtBc.Text)) = 0 Then
                 e.Cancel = True
                 Exit Sub

@@ -369,7 +369,7 @@ Nextbillno:
         Try
             ' Validation is skipped when focus is on exit or close, so the user can leave without
             ' entering a valid number.
-            If CmdExit.Focused = True Or BtnHeaderClose.Focused Then Exit Sub
+            If ActiveControl Is CmdExit Or ActiveControl Is BtnHeaderClose Then Exit Sub
             If Len(Trim(Txtvou.Text)) = 0 Then
                 e.Cancel = True
                 Exit Sub
@@ -416,7 +416,7 @@ Nextbillno:
 
     Private Sub dtpdt_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles dtpdt.Validating
         Try
-            If CmdExit.Focused = True Or BtnHeaderClose.Focused Then Exit Sub
+            If ActiveControl Is CmdExit Or ActiveControl Is BtnHeaderClose Then Exit Sub
             ' There are three checks, applied in order: the accounting year, then the entry
             ' period, then the back-days window (only when m_Backdays is nonzero).
             If dtpdt.Value < m_Sysc.AcStartDate Or dtpdt.Value > m_Sysc.AcEndDate Then

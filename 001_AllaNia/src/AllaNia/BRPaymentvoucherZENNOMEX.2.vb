@@ -115,7 +115,7 @@ Partial Public Class BRPaymentvoucherZENNOMEX
         Try
             ' Skipping the checks when Exit or Close has focus lets the user leave a blank or
             ' invalid code.
-            If CmdExit.Focused Or BtnHeaderClose.Focused Then Exit Sub
+            If ActiveControl Is CmdExit Or ActiveControl Is BtnHeaderClose Then Exit Sub
             ' Cancelling keeps focus here until the code is non-blank, exists, and is of type CA
             ' or BA.
             If Len(Trim(TxtCode.Text)) = 0 Then
@@ -159,7 +159,7 @@ Partial Public Class BRPaymentvoucherZENNOMEX
 
     Private Sub TxtBc_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtBc.Validating
         Try
-            If CmdExit.Focused Or BtnHeaderClose.Focused Then Exit Sub
+            If ActiveControl Is CmdExit Or ActiveControl Is BtnHeaderClose Then Exit Sub
             If Len(Trim(TxtBc.Text)) = 0 Then
                 e.Cancel = True
                 Exit Sub

@@ -275,7 +275,7 @@ Partial Public Class BRPaymentvoucherZENNOMEX
         Try
             ' Leaving toward Exit or the header close button skips validation, so the form can be
             ' closed without a valid entry.
-            If CmdExit.Focused = True Or BtnHeaderClose.Focused = True Then Exit Sub
+            If ActiveControl Is CmdExit Or ActiveControl Is BtnHeaderClose Then Exit Sub
 
             If Len(Trim(Txtvou.Text)) = 0 Then
                 e.Cancel = True
@@ -327,7 +327,7 @@ Partial Public Class BRPaymentvoucherZENNOMEX
 
     Private Sub dtpdt_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles dtpdt.Validating
         Try
-            If CmdExit.Focused = True Or BtnHeaderClose.Focused = True Then Exit Sub
+            If ActiveControl Is CmdExit Or ActiveControl Is BtnHeaderClose Then Exit Sub
             ' The date must fall in the accounting year and then in the entry window. These two
             ' checks cancel without a message, unlike the back-days check.
             If dtpdt.Value < m_Sysc.AcStartDate Or dtpdt.Value > m_Sysc.AcEndDate Then

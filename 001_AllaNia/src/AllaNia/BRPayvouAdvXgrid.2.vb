@@ -100,7 +100,7 @@ Partial Public Class BRPayvouAdvXgrid
         Try
             ' Validation is skipped when focus is going to Exit or Close, so a blank or bad field
             ' cannot block leaving the form.
-            If CmdExit.Focused Or BtnHeaderClose.Focused Then Exit Sub
+            If ActiveControl Is CmdExit Or ActiveControl Is BtnHeaderClose Then Exit Sub
             ' Cancelling keeps focus in the box. No message is shown for any rejection here.
             If Len(Trim(TxtCode.Text)) = 0 Then e.Cancel = True : Exit Sub
             AcdataFn.GetAcmas(Trim(TxtCode.Text), Acdata, DbService1)
@@ -135,7 +135,7 @@ Partial Public Class BRPayvouAdvXgrid
     End Sub
     Private Sub TxtBc_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtBc.Validating
         Try
-            If CmdExit.Focused Or BtnHeaderClose.Focused Then Exit Sub
+            If ActiveControl Is CmdExit Or ActiveControl Is BtnHeaderClose Then Exit Sub
             If Len(Trim(TxtBc.Text)) = 0 Then e.Cancel = True : Exit Sub
             BrdataFn.GetBrmas(Trim(TxtBc.Text), Brdata, DbService1)
             If Not Brdata.BrExists Then

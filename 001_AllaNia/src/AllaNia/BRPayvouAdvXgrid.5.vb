@@ -66,7 +66,7 @@ Partial Public Class BRPayvouAdvXgrid
         Try
             ' Skipped when leaving through Exit or close, so a blank or too-high number does not
             ' trap the user.
-            If CmdExit.Focused Or BtnHeaderClose.Focused Then Exit Sub
+            If ActiveControl Is CmdExit Or ActiveControl Is BtnHeaderClose Then Exit Sub
             If Len(Trim(Txtvou.Text)) = 0 Then
                 e.Cancel = True
                 Exit Sub
@@ -107,7 +107,7 @@ Partial Public Class BRPayvouAdvXgrid
         Try
             ' Validation is skipped while Exit or the header close button has focus, so the form
             ' can be left with an invalid date.
-            If CmdExit.Focused Or BtnHeaderClose.Focused Then Exit Sub
+            If ActiveControl Is CmdExit Or ActiveControl Is BtnHeaderClose Then Exit Sub
             ' Both ranges must hold: the accounting year here, then the entry window below.
             If dtpdt.Value < m_Sysc.AcStartDate Or dtpdt.Value > m_Sysc.AcEndDate Then
                 e.Cancel = True

@@ -103,7 +103,7 @@ Partial Public Class BRPayvouXgrid
         Try
             ' Validation is skipped while an exit button has focus, so the user can leave with an
             ' invalid entry.
-            If CmdExit.Focused Or BtnHeaderClose.Focused Then Exit Sub
+            If ActiveControl Is CmdExit Or ActiveControl Is BtnHeaderClose Then Exit Sub
             If Len(Trim(TxtCode.Text)) = 0 Then
                 e.Cancel = True
                 Exit Sub
@@ -144,7 +144,7 @@ Partial Public Class BRPayvouXgrid
         Try
             ' Validation is skipped while an exit button has focus, so the user can leave with an
             ' invalid entry.
-            If CmdExit.Focused Or BtnHeaderClose.Focused Then Exit Sub
+            If ActiveControl Is CmdExit Or ActiveControl Is BtnHeaderClose Then Exit Sub
             If Len(Trim(TxtBc.Text)) = 0 Then
                 e.Cancel = True
                 Exit Sub

@@ -13,7 +13,7 @@ Partial Public Class BRPayvouXgrid
         Try
             ' Validation is skipped while Exit or Close has focus, so the user can leave a bad
             ' field without being held in it.
-            If CmdExit.Focused = True Or BtnHeaderClose.Focused Then
+            If ActiveControl Is CmdExit Or ActiveControl Is BtnHeaderClose Then
                 Exit Sub
             End If
             If Len(Trim(Txtvou.Text)) = 0 Then
@@ -51,7 +51,7 @@ Partial Public Class BRPayvouXgrid
     End Sub
     Private Sub dtpdt_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles dtpdt.Validating
         Try
-            If CmdExit.Focused = True Or BtnHeaderClose.Focused Then
+            If ActiveControl Is CmdExit Or ActiveControl Is BtnHeaderClose Then
                 Exit Sub
             End If
             If dtpdt.Value < m_Sysc.AcStartDate Or dtpdt.Value > m_Sysc.AcEndDate Then

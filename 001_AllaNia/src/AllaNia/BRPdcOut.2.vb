@@ -108,7 +108,7 @@ Partial Public Class BRPdcOut
         Try
             ' Validation is skipped while Exit or Close has focus, so the form can be left with a
             ' blank or unknown entry.
-            If CmdExit.Focused = True Or BtnHeaderClose.Focused = True Then Exit Sub
+            If ActiveControl Is CmdExit Or ActiveControl Is BtnHeaderClose Then Exit Sub
             ' Cancelling keeps focus in the box until a code is entered that exists and has type
             ' 1.
             If Len(Trim(TxtCode.Text)) = 0 Then : e.Cancel = True : Exit Sub : End If
@@ -144,7 +144,7 @@ Partial Public Class BRPdcOut
     Private Sub TxtBc_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtBc.Validating
 
         Try
-            If CmdExit.Focused = True Or BtnHeaderClose.Focused = True Then Exit Sub
+            If ActiveControl Is CmdExit Or ActiveControl Is BtnHeaderClose Then Exit Sub
             If Len(Trim(TxtBc.Text)) = 0 Then : e.Cancel = True : Exit Sub : End If
             BrdataFn.GetBrmas(Trim(TxtBc.Text), Brdata, DbService1)
             If Brdata.BrExists = False Then : e.Cancel = True : Exit Sub : End If

@@ -378,8 +378,8 @@ NextBill:
         Try
             ' Validation is skipped when leaving by Exit or Close, so the form can be closed with
             ' a bad number.
-            If Me.CmdExit.Focused = True Then Exit Sub
-            If Me.BtnHeaderClose.Focused = True Then Exit Sub
+            If ActiveControl Is Me.CmdExit Then Exit Sub
+            If ActiveControl Is Me.BtnHeaderClose Then Exit Sub
             If Len(Trim(Txtvou.Text)) = 0 Then
                 e.Cancel = True
                 Exit Sub
@@ -419,8 +419,8 @@ NextBill:
 #Region "Date Validating"
     Private Sub dtpdt_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles dtpdt.Validating
         Try
-            If Me.CmdExit.Focused = True Then Exit Sub
-            If Me.BtnHeaderClose.Focused = True Then Exit Sub
+            If ActiveControl Is Me.CmdExit Then Exit Sub
+            If ActiveControl Is Me.BtnHeaderClose Then Exit Sub
             ' The date must fall inside the accounting year and then inside the entry window. Both
             ' rejections are silent.
             If dtpdt.Value < m_Sysc.AcStartDate Or dtpdt.Value > m_Sysc.AcEndDate Then

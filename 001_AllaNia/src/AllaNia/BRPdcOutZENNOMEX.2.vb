@@ -118,7 +118,7 @@ Partial Public Class BRPdcOutZENNOMEX
         Try
             ' Leaving through Exit or Close skips validation, so the form can be left with a blank
             ' or invalid field.
-            If CmdExit.Focused Or BtnHeaderClose.Focused Then
+            If ActiveControl Is CmdExit Or ActiveControl Is BtnHeaderClose Then
                 Exit Sub
             End If
 
@@ -165,7 +165,7 @@ Partial Public Class BRPdcOutZENNOMEX
 
     Private Sub TxtBc_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtBc.Validating
         Try
-            If CmdExit.Focused Or BtnHeaderClose.Focused Then
+            If ActiveControl Is CmdExit Or ActiveControl Is BtnHeaderClose Then
                 Exit Sub
             End If
 

@@ -99,7 +99,7 @@ Partial Public Class BRRctvouAdvXgrid
 
             ' Validation is skipped while Exit or the header Close button has focus. Otherwise
             ' e.Cancel would keep focus here and block leaving the form.
-            If Me.CmdExit.Focused = True Or Me.BtnHeaderClose.Focused = True Then Exit Sub
+            If ActiveControl Is Me.CmdExit Or ActiveControl Is Me.BtnHeaderClose Then Exit Sub
 
             If Len(Trim(TxtCode.Text)) = 0 Then
                 e.Cancel = True : Exit Sub
@@ -144,7 +144,7 @@ Partial Public Class BRRctvouAdvXgrid
         Try
 
             ' Same as the account check, so an empty or bad branch never traps the user on close.
-            If Me.CmdExit.Focused = True Or Me.BtnHeaderClose.Focused = True Then Exit Sub
+            If ActiveControl Is Me.CmdExit Or ActiveControl Is Me.BtnHeaderClose Then Exit Sub
 
             If Len(Trim(TxtBc.Text)) = 0 Then
                 e.Cancel = True : Exit Sub

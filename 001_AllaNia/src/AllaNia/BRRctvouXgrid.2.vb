@@ -107,7 +107,7 @@ Partial Public Class BRRctvouXgrid
         Try
             ' Validation is skipped while an exit button has focus, so the form can be left with
             ' an invalid entry.
-            If CmdExit.Focused Or BtnHeaderClose.Focused Then Exit Sub
+            If ActiveControl Is CmdExit Or ActiveControl Is BtnHeaderClose Then Exit Sub
             If Len(Trim(TxtCode.Text)) = 0 Then
                 e.Cancel = True
                 Exit Sub
@@ -151,7 +151,7 @@ Partial Public Class BRRctvouXgrid
         Try
             ' Validation is skipped while an exit button has focus, so the form can be left with
             ' an invalid entry.
-            If CmdExit.Focused Or BtnHeaderClose.Focused Then Exit Sub
+            If ActiveControl Is CmdExit Or ActiveControl Is BtnHeaderClose Then Exit Sub
             If Len(Trim(TxtBc.Text)) = 0 Then
                 e.Cancel = True
                 Exit Sub

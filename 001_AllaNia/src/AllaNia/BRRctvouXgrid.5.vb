@@ -12,7 +12,7 @@ Partial Public Class BRRctvouXgrid
         Try
             ' When an exit button has focus, validation is skipped so the form can close with bad
             ' input.
-            If CmdExit.Focused Or BtnHeaderClose.Focused Then Exit Sub
+            If ActiveControl Is CmdExit Or ActiveControl Is BtnHeaderClose Then Exit Sub
             If Len(Trim(Txtvou.Text)) = 0 Then
                 e.Cancel = True
                 Exit Sub
@@ -53,7 +53,7 @@ Partial Public Class BRRctvouXgrid
     Private Sub dtpdt_Validating(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles dtpdt.Validating
         Try
 
-            If CmdExit.Focused Or BtnHeaderClose.Focused Then Exit Sub
+            If ActiveControl Is CmdExit Or ActiveControl Is BtnHeaderClose Then Exit Sub
             ' The date must lie in both the accounting period and the entry period. Focus stays
             ' here until it does.
             If dtpdt.Value < m_Sysc.AcStartDate Or dtpdt.Value > m_Sysc.AcEndDate Then

@@ -110,7 +110,7 @@ Partial Public Class BRReceiptvoucher
         Try
             ' Validation is skipped while Exit or the header close button has focus, so the user
             ' can leave with an invalid field. Otherwise e.Cancel keeps focus in the box.
-            If CmdExit.Focused = True Or BtnHeaderClose.Focused = True Then Exit Sub
+            If ActiveControl Is CmdExit Or ActiveControl Is BtnHeaderClose Then Exit Sub
             If Len(Trim(TxtCode.Text)) = 0 Then
                 e.Cancel = True
                 Exit Sub
@@ -154,7 +154,7 @@ Partial Public Class BRReceiptvoucher
             ' Validation is skipped while Exit or the header close button has focus. Otherwise a
             ' blank or unknown branch keeps focus in the box, and a valid one stores its id in Tag
             ' for saving.
-            If CmdExit.Focused = True Or BtnHeaderClose.Focused = True Then Exit Sub
+            If ActiveControl Is CmdExit Or ActiveControl Is BtnHeaderClose Then Exit Sub
             If Len(Trim(TxtBc.Text)) = 0 Then
                 e.Cancel = True
                 Exit Sub

@@ -117,7 +117,7 @@ Partial Public Class BRReceiptvoucherZENNOMEX
         Try
             ' Skipping validation when Exit or Close has focus lets the user leave while the field
             ' is blank or invalid.
-            If CmdExit.Focused Or BtnHeaderClose.Focused Then Exit Sub
+            If ActiveControl Is CmdExit Or ActiveControl Is BtnHeaderClose Then Exit Sub
 
             If Len(Trim(TxtCode.Text)) = 0 Then
                 e.Cancel = True
@@ -163,7 +163,7 @@ Partial Public Class BRReceiptvoucherZENNOMEX
 
     Private Sub TxtBc_Validating(sender As Object, e As CancelEventArgs) Handles TxtBc.Validating
         Try
-            If CmdExit.Focused Or BtnHeaderClose.Focused Then Exit Sub
+            If ActiveControl Is CmdExit Or ActiveControl Is BtnHeaderClose Then Exit Sub
 
             If Len(Trim(TxtBc.Text)) = 0 Then
                 e.Cancel = True

@@ -268,7 +268,7 @@ Partial Public Class BRReceiptvoucherZENNOMEX
         Try
             ' Validation is skipped while Exit or Close has focus, so the form can be left with an
             ' empty or invalid voucher number.
-            If CmdExit.Focused = True Or BtnHeaderClose.Focused = True Then Exit Sub
+            If ActiveControl Is CmdExit Or ActiveControl Is BtnHeaderClose Then Exit Sub
             If Len(Trim(Txtvou.Text)) = 0 Then
                 e.Cancel = True
                 Exit Sub
@@ -308,7 +308,7 @@ Partial Public Class BRReceiptvoucherZENNOMEX
     End Sub
     Private Sub dtpdt_Validating(sender As System.Object, e As System.ComponentModel.CancelEventArgs) Handles dtpdt.Validating
         Try
-            If CmdExit.Focused = True Or BtnHeaderClose.Focused = True Then Exit Sub
+            If ActiveControl Is CmdExit Or ActiveControl Is BtnHeaderClose Then Exit Sub
             ' The date must first fall inside the accounting year and then inside the narrower
             ' entry window.
             If dtpdt.Value < m_Sysc.AcStartDate Or dtpdt.Value > m_Sysc.AcEndDate Then

@@ -67,7 +67,7 @@ Public Class BRSNew
     End Sub
 
     Private Sub txtBc_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles txtBc.Validating
-        If BtnClose.Focused = True Then Exit Sub
+        If ActiveControl Is BtnClose Then Exit Sub
         ' A blank branch takes every branch.
         LblBc.Text = ""
         If Len(Trim(txtBc.Text)) = 0 Then Exit Sub
@@ -86,7 +86,7 @@ Public Class BRSNew
     End Sub
 
     Private Sub TxtCode_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles TxtCode.Validating
-        If BtnClose.Focused = True Then Exit Sub
+        If ActiveControl Is BtnClose Then Exit Sub
         LblAcnm.Text = ""
         ' A blank code is let through.
         If Len(Trim(TxtCode.Text)) = 0 Then Exit Sub

@@ -389,7 +389,7 @@ Nxt:
     Private Sub Txtvou_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles Txtvou.Validating
         Try
             ' Lets the user close the form without entering a valid number.
-            If CmdExit.Focused Or BtnHeaderClose.Focused Then Exit Sub
+            If ActiveControl Is CmdExit Or ActiveControl Is BtnHeaderClose Then Exit Sub
             If Len(Trim(Txtvou.Text)) = 0 Then e.Cancel = True : Exit Sub
             ' Only existing numbers, or the next new one, are accepted.
             If Val(Txtvou.Text) > LastVou Then e.Cancel = True : Exit Sub
@@ -418,7 +418,7 @@ Nxt:
 
     Private Sub dtpdt_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles dtpdt.Validating
         Try
-            If CmdExit.Focused Or BtnHeaderClose.Focused Then Exit Sub
+            If ActiveControl Is CmdExit Or ActiveControl Is BtnHeaderClose Then Exit Sub
             ' The date must lie within the accounting year and also within the entry window.
             If dtpdt.Value < m_Sysc.AcStartDate Or dtpdt.Value > m_Sysc.AcEndDate Then e.Cancel = True : Exit Sub
             If dtpdt.Value < m_Sysc.AcEntryStartDate Or dtpdt.Value > m_Sysc.AcEntryEndDate Then e.Cancel = True : Exit Sub
@@ -440,7 +440,7 @@ Nxt:
 
         Dim CshBal As Double = 0
         Try
-            If CmdExit.Focused = True Or BtnHeaderClose.Focused = True Then Exit Sub
+            If ActiveControl Is CmdExit Or ActiveControl Is BtnHeaderClose Then Exit Sub
             If Len(Trim(TxtCode.Text)) = 0 Then : e.Cancel = True : Exit Sub : End If
             AcdataFn.GetAcmas(Trim(TxtCode.Text), Acdata, DbService1)
             If Acdata.AcExists = False Then : e.Cancel = True : Exit Sub : End If
@@ -458,7 +458,7 @@ Nxt:
     Private Sub TxtBc_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtBc.Validating
 
         Try
-            If CmdExit.Focused = True Or BtnHeaderClose.Focused = True Then Exit Sub
+            If ActiveControl Is CmdExit Or ActiveControl Is BtnHeaderClose Then Exit Sub
             If Len(Trim(TxtBc.Text)) = 0 Then : e.Cancel = True : Exit Sub : End If
             BrdataFn.GetBrmas(Trim(TxtBc.Text), Brdata, DbService1)
             If Brdata.BrExists = False Then : e.Cancel = True : Exit Sub : End If

@@ -152,7 +152,7 @@ cloop:
         AddtoPayGrid()
     End Sub
     Private Sub TxtCno_Validating(ByVal sender As Object, ByVal e As CancelEventArgs) Handles TxtCno.Validating
-        If CmbCtyp.Focused Then Exit Sub
+        If ActiveControl Is CmbCtyp Then Exit Sub
         ' Skips the lookup when leaving toward the close button or when the copy panel is hidden,
         ' so the panel can be closed without a valid bill number.
         If Me.ActiveControl?.Name = "BtnCopyExit" Or GrpCopy.Visible = False Then Exit Sub
@@ -298,7 +298,7 @@ cloop:
     End Sub
     Private Sub TxtRc_Validating(sender As Object, e As CancelEventArgs) Handles TxtRc.Validating
         'Validating
-        If btnexit.Focused Or CmdCust.Focused Then Exit Sub
+        If ActiveControl Is btnexit Or ActiveControl Is CmdCust Then Exit Sub
         Repdatafn.GetRepMas(TxtRc.Text, RepData)
         If RepData.CRM_EXIST = False Then
             e.Cancel = True

@@ -35,7 +35,7 @@ Partial Public Class Billing
         Dim Res As Double
         ' Leaving the field for these controls skips validation, so the user can cancel or switch
         ' type without a valid code.
-        If BtnCancel.Focused Or btnexit.Focused Or BtnCopy.Focused Or BtnRecall.Focused Or CmbBtyp.Focused Or BtnHeaderClose.Focused Or CmbPaytype.Focused Then
+        If ActiveControl Is BtnCancel Or ActiveControl Is btnexit Or ActiveControl Is BtnCopy Or ActiveControl Is BtnRecall Or ActiveControl Is CmbBtyp Or ActiveControl Is BtnHeaderClose Or ActiveControl Is CmbPaytype Then
             Exit Sub
         End If
         ' Cashier branches may bill without an account code.

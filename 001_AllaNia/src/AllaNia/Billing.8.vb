@@ -209,7 +209,7 @@ SkipStk:
     Private Sub TxtMpc_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles TxtMpc.Validating
         ' Validation is bypassed when the exit button has focus, so the panel can be closed
         ' without a valid product.
-        If BtnPnlTrnexit.Focused Then Exit Sub
+        If ActiveControl Is BtnPnlTrnexit Then Exit Sub
         ' An empty code cancels validation, which keeps focus in the box.
         If Len(Trim(TxtMpc.Text)) = 0 Then e.Cancel = True : Exit Sub
         ' TxtPc receives the resolved code. The box stays focused until the code matches an

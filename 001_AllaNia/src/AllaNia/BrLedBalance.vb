@@ -49,7 +49,7 @@ Public Class BrLedBalance
     End Sub
 
     Private Sub TxtCode_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles TxtCode.Validating
-        If BtnClose.Focused = True Then Exit Sub
+        If ActiveControl Is BtnClose Then Exit Sub
         LblAcnm.Text = ""
         ' A blank code is let through.
         If Len(Trim(TxtCode.Text)) = 0 Then Exit Sub

@@ -83,7 +83,7 @@ Public Class BranchMasterOLD
     Private Sub TxtCode_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtCode.Validating
         ' Moving to Close or the search button skips the lookup, so the user can leave an empty
         ' code.
-        If CmdExit.Focused Or BtnSrch.Focused Then Exit Sub
+        If ActiveControl Is CmdExit Or ActiveControl Is BtnSrch Then Exit Sub
         ' An empty code keeps focus in the code box.
         If Len(Trim(TxtCode.Text)) = 0 Then
             e.Cancel = True

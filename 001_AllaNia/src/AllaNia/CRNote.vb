@@ -74,7 +74,7 @@ Public Class CRNote
                 Exit Sub
             End If
             ' Validation is skipped while the date picker has focus.
-            If Dtpdt.Focused Then Exit Sub
+            If ActiveControl Is Dtpdt Then Exit Sub
 
             If InStr(txtcode.Text, "|") > 0 Then
                 arr = Split(txtcode.Text, "|")
@@ -767,7 +767,7 @@ Nextrec:
                 ' EditingControlShowing.
                 DgvVehicle.Columns.Item("le_cod").Width = 100
                 'If user is not leaving from Ledger Name control
-                If Me.Dtpdt.Focused Then Exit Sub
+                If ActiveControl Is Me.Dtpdt Then Exit Sub
                 Acode = RnullS(e.FormattedValue)
                 ' When the text contains "|", only the field after the first "|" is kept as the
                 ' code.

@@ -621,7 +621,7 @@ Nextrow:
     ''' </summary>
     Private Sub TxtBc_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtBc.Validating
         Try
-            If BtnExit.Focused Then Exit Sub
+            If ActiveControl Is BtnExit Then Exit Sub
             If Len(Trim(TxtBc.Text)) = 0 Then e.Cancel = True : Exit Sub
             BrdataFn.GetBrmas(Trim(TxtBc.Text), Brdata, Srv)
             If Not Brdata.BrExists Then e.Cancel = True : Exit Sub
@@ -653,7 +653,7 @@ Nextrow:
     ''' when m_Editvoucher is nonzero and the user has m_RvRight.
     ''' </summary>
     Private Sub Txtvouno_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles Txtvouno.Validating
-        If BtnExit.Focused Then Exit Sub
+        If ActiveControl Is BtnExit Then Exit Sub
         ' Callers pass Nothing for e. Under Resume Next, a Cancel assignment on Nothing is skipped
         ' rather than thrown.
         On Error Resume Next
@@ -710,7 +710,7 @@ Nextrow:
     ''' focus is going to Exit or to the rep search button.
     ''' </summary>
     Private Sub TxtRc_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles TxtRc.Validating
-        If (BtnExit.Focused) Or (BtnCmpSearch.Focused) Then Exit Sub
+        If (ActiveControl Is BtnExit) Or (ActiveControl Is BtnCmpSearch) Then Exit Sub
         If Trim(TxtRc.Text) = "" Then Exit Sub
         Repdatafn.GetRepMas(Trim(TxtRc.Text), Repdata)
         If Repdata.CRM_EXIST Then
@@ -841,7 +841,7 @@ Nextbill:
     ''' filled in and validated.
     ''' </summary>
     Private Sub TxtCustCode_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles TxtCustCode.Validating
-        If BtnExit.Focused Then Exit Sub
+        If ActiveControl Is BtnExit Then Exit Sub
         If Trim(TxtCustCode.Text) = "" Then Exit Sub
         Cusdatafn.GetAcmas(Trim(TxtCustCode.Text), Cusdata, Srv)
         If Cusdata.AcExists Then
@@ -891,7 +891,7 @@ Nextbill:
     ''' a red warning and keeps focus.
     ''' </summary>
     Private Sub DtpDate_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles DtpDate.Validating
-        If BtnExit.Focused Or Txtvouno.Focused Or BtnPrint.Focused Then Exit Sub
+        If ActiveControl Is BtnExit Or ActiveControl Is Txtvouno Or ActiveControl Is BtnPrint Then Exit Sub
         If DtpDate.Value < m_Sysc.AcEntryStartDate Or DtpDate.Value > m_Sysc.AcEntryEndDate Then
             Displaywarning("Date out of Range")
             e.Cancel = True

@@ -621,7 +621,7 @@ L0:
     ''' </summary>
     Private Sub TxtBc_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtBc.Validating
         Try
-            If BtnExit.Focused = True Then Exit Sub
+            If ActiveControl Is BtnExit Then Exit Sub
             If Len(Trim(TxtBc.Text)) = 0 Then
                 e.Cancel = True
                 Exit Sub
@@ -689,7 +689,7 @@ L0:
     Private Sub DtpDate_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles DtpDate.Validating
         ' The range check is skipped when moving to Exit or to the voucher number, so the user can
         ' leave or switch vouchers.
-        If BtnExit.Focused = True Or Txtvouno.Focused Then Exit Sub
+        If ActiveControl Is BtnExit Or ActiveControl Is Txtvouno Then Exit Sub
         If DtpDate.Value < m_Sysc.AcEntryStartDate Or DtpDate.Value > m_Sysc.AcEntryEndDate Then
             Displaywarning("Date out of Range")
             e.Cancel = True
@@ -738,7 +738,7 @@ L0:
     Private Sub TxtRc_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtRc.Validating
         ' An empty rep is accepted. The lookup is skipped when focus moves to the cheque date, the
         ' search button or Exit.
-        If BtnExit.Focused = True Or DtpChdt.Focused Or BtnCmpSearch.Focused Then Exit Sub
+        If ActiveControl Is BtnExit Or ActiveControl Is DtpChdt Or ActiveControl Is BtnCmpSearch Then Exit Sub
         If Trim(TxtRc.Text) = "" Then
             Exit Sub
         End If
@@ -830,7 +830,7 @@ Nextrec:
     Private Sub TxtCaBank_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtCaBank.Validating
         ' The bank must be an existing account with AC_UNTYP 'BA'. The check is skipped for Exit,
         ' the voucher box and the search button so those stay reachable.
-        If BtnExit.Focused = True Or Txtvouno.Focused Or BtnSuppSearch.Focused Then Exit Sub
+        If ActiveControl Is BtnExit Or ActiveControl Is Txtvouno Or ActiveControl Is BtnSuppSearch Then Exit Sub
 
         ACdatafn.GetAcmas(Trim(TxtCaBank.Text), ACdata, Srv)
         If ACdata.AcExists = True Then
@@ -899,7 +899,7 @@ Nextrec:
 
     End Sub
     Private Sub TxtCustCode_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles TxtCustCode.Validating
-        If BtnExit.Focused = True Then Exit Sub
+        If ActiveControl Is BtnExit Then Exit Sub
         If Trim(TxtCustCode.Text) = "" Then
             Exit Sub
         End If

@@ -73,7 +73,7 @@ Public Class ChequeReal
 
     Private Sub TxtCode_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtCode.Validating
         Try
-            If CmdExit.Focused() Or BtnHeaderClose.Focused() Then Exit Sub
+            If ActiveControl Is CmdExit() Or ActiveControl Is BtnHeaderClose() Then Exit Sub
             If Len(Trim(TxtCode.Text)) = 0 Then
                 e.Cancel = True : Exit Sub
             End If
@@ -94,7 +94,7 @@ Public Class ChequeReal
     ''' <summary>A blank branch takes every branch; a code must be a known branch.</summary>
     Private Sub TxtBc_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtBc.Validating
         Try
-            If CmdExit.Focused() Or BtnHeaderClose.Focused() Then Exit Sub
+            If ActiveControl Is CmdExit() Or ActiveControl Is BtnHeaderClose() Then Exit Sub
             LblBc.Text = ""
             TxtBc.Tag = 0
             If Len(Trim(TxtBc.Text)) = 0 Then Exit Sub

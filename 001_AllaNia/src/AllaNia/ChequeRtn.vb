@@ -317,7 +317,7 @@ Public Class ChequeRtn
     Private Sub DtpDate_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles DtpDate.Validating
         ' The check is skipped when focus moves to Exit or the voucher box. Otherwise the date
         ' must fall within the entry period, inclusive, and focus stays here until it does.
-        If BtnExit.Focused Or Txtvouno.Focused Then Exit Sub
+        If ActiveControl Is BtnExit Or ActiveControl Is Txtvouno Then Exit Sub
         If DtpDate.Value < m_Sysc.AcEntryStartDate Or DtpDate.Value > m_Sysc.AcEntryEndDate Then
             Call Displaywarning("Date out of Range")
             e.Cancel = True
@@ -408,7 +408,7 @@ Public Class ChequeRtn
     End Sub
     Private Sub TxtBc_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles TxtBc.Validating
         Try
-            If BtnExit.Focused Then Exit Sub
+            If ActiveControl Is BtnExit Then Exit Sub
             ' Called from Load with e as Nothing, a failed check ends in the Catch instead of
             ' cancelling. On success, Tag gets the branch id.
             If Len(Trim(TxtBc.Text)) = 0 Then e.Cancel = True : Exit Sub
@@ -437,7 +437,7 @@ Public Class ChequeRtn
         ' raises an error that On Error Resume Next skips, so the Exit Sub after it still runs.
         On Error Resume Next
 
-        If BtnExit.Focused Then
+        If ActiveControl Is BtnExit Then
             Exit Sub
         End If
         If Len(Trim(Txtvouno.Text)) = 0 Then
@@ -511,7 +511,7 @@ Public Class ChequeRtn
     End Sub
     Private Sub TxtRc_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles TxtRc.Validating
         ' The check is skipped when focus moves to Exit, the cheque date or the search button.
-        If BtnExit.Focused Or DtpChdt.Focused Or BtnCmpSearch.Focused Then Exit Sub
+        If ActiveControl Is BtnExit Or ActiveControl Is DtpChdt Or ActiveControl Is BtnCmpSearch Then Exit Sub
         Call Repdatafn.GetRepMas(Trim(TxtRc.Text), Repdata)
         If Repdata.CRM_EXIST = True Then
             LblRc.Text = Repdata.CRM_NM
@@ -566,7 +566,7 @@ Public Class ChequeRtn
     End Sub
     Private Sub TxtCaBank_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles TxtCaBank.Validating
         ''''''''''CANCEL''''''''''''
-        If BtnExit.Focused Or Txtvouno.Focused Or BtnSuppSearch.Focused Then Exit Sub
+        If ActiveControl Is BtnExit Or ActiveControl Is Txtvouno Or ActiveControl Is BtnSuppSearch Then Exit Sub
         Call ACdatafn.GetAcmas(Trim(TxtCaBank.Text), ACdata, Srv)
         If ACdata.AcExists = True Then
             ' Only accounts of unit type BA are accepted as the bank.
@@ -626,7 +626,7 @@ Public Class ChequeRtn
     End Sub
 
     Private Sub TxtCustCode_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles TxtCustCode.Validating
-        If BtnExit.Focused Then Exit Sub
+        If ActiveControl Is BtnExit Then Exit Sub
         ' A blank party passes validation here; BtnSave_Click rejects it at save time.
         If Trim(TxtCustCode.Text) = "" Then Exit Sub
         ''''POPULATING DEFAULTS FROM CUSTOMER'S MASTER'''

@@ -105,7 +105,7 @@ Public Class ClosingVoucher
 
     Private Sub TxtBc_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtBc.Validating
         Try
-            If CmdExit.Focused() Or BtnHeaderClose.Focused() Then Exit Sub
+            If ActiveControl Is CmdExit() Or ActiveControl Is BtnHeaderClose() Then Exit Sub
             If Len(Trim(TxtBc.Text)) = 0 Then
                 e.Cancel = True : Exit Sub
             End If
@@ -326,7 +326,7 @@ Public Class ClosingVoucher
 
     Private Sub Txtvou_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Txtvou.Validating
         Try
-            If CmdExit.Focused() Or BtnHeaderClose.Focused() Then Exit Sub
+            If ActiveControl Is CmdExit() Or ActiveControl Is BtnHeaderClose() Then Exit Sub
             If Len(Trim(Txtvou.Text)) = 0 Then
                 e.Cancel = True : Exit Sub
             End If
@@ -365,7 +365,7 @@ Public Class ClosingVoucher
 #Region "dtpdt_validating"
     Private Sub dtpdt_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles dtpdt.Validating
         Try
-            If CmdExit.Focused() Or BtnHeaderClose.Focused() Then Exit Sub
+            If ActiveControl Is CmdExit() Or ActiveControl Is BtnHeaderClose() Then Exit Sub
             If Format(dtpdt.Value, "yyyy-MM-dd") < Format(m_Sysc.AcStartDate, "yyyy-MM-dd") Or Format(dtpdt.Value, "yyyy-MM-dd") > Format(m_Sysc.AcEndDate, "yyyy-MM-dd") Then
                 e.Cancel = True : Exit Sub
             End If

@@ -76,7 +76,7 @@ Public Class CombopackNew
 
     ''' <summary>The code must be a combo product; its saved pack, if any, is loaded.</summary>
     Private Sub TxtCode_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtCode.Validating
-        If BtnClose.Focused Then Exit Sub
+        If ActiveControl Is BtnClose Then Exit Sub
         If Len(Trim(TxtCode.Text)) = 0 Then e.Cancel = True : Exit Sub
         TxtCode.Text = Trim(Prodatafn.GetBarcode(Trim(TxtCode.Text), 0, m_BranchCode, ""))
         Prodatafn.GetProMas(Trim(TxtCode.Text), Prodata)

@@ -248,7 +248,7 @@ Partial Public Class ContraXgrid
         Try
             ' Validation is skipped when focus is on Exit or header close, so the user can always
             ' leave the form.
-            If CmdExit.Focused Or BtnHeaderClose.Focused Then Exit Sub
+            If ActiveControl Is CmdExit Or ActiveControl Is BtnHeaderClose Then Exit Sub
             If Len(Trim(Txtvou.Text)) = 0 Then e.Cancel = True : GoTo exitsub
             ' Only existing numbers or the next free one can be entered. LastVou holds the next
             ' number from Get_ContraVouNo, or m_Gvouno when a number was passed in.
@@ -284,7 +284,7 @@ exitsub:
         Try
             ' Validation is skipped here so Exit or header close can still close the form with an
             ' invalid date.
-            If CmdExit.Focused Or BtnHeaderClose.Focused Then Exit Sub
+            If ActiveControl Is CmdExit Or ActiveControl Is BtnHeaderClose Then Exit Sub
             ' The date must fall within the accounting year and then within the entry window. Both
             ' checks cancel without a message.
             If dtpdt.Value < m_Sysc.AcStartDate Or dtpdt.Value > m_Sysc.AcEndDate Then

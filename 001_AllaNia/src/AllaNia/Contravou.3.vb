@@ -69,7 +69,7 @@ Partial Public Class Contravou
         Try
             ' Validation is skipped when focus is on Exit or the header close button, so a blank
             ' or bad field does not stop the user leaving.
-            If CmdExit.Focused Or BtnHeaderClose.Focused Then Exit Sub
+            If ActiveControl Is CmdExit Or ActiveControl Is BtnHeaderClose Then Exit Sub
             If Len(Trim(TxtCode.Text)) = 0 Then e.Cancel = True : Exit Sub
             AcdataFn.GetAcmas(Trim(TxtCode.Text), Acdata, DbService1)
             If Not Acdata.AcExists Then e.Cancel = True : Exit Sub
@@ -98,7 +98,7 @@ Partial Public Class Contravou
         Try
             ' Validation is skipped when focus is on Exit or the header close button, so a blank
             ' or bad field does not stop the user leaving.
-            If CmdExit.Focused Or BtnHeaderClose.Focused Then Exit Sub
+            If ActiveControl Is CmdExit Or ActiveControl Is BtnHeaderClose Then Exit Sub
             If Len(Trim(TxtBc.Text)) = 0 Then e.Cancel = True : Exit Sub
             BrdataFn.GetBrmas(Trim(TxtBc.Text), Brdata, DbService1)
             If Not Brdata.BrExists Then e.Cancel = True : Exit Sub

@@ -361,7 +361,7 @@ l1:
         Try
             ' Validation is skipped when leaving toward an exit button so the form can still
             ' close.
-            If CmdExit.Focused Or BtnHeaderClose.Focused Then Exit Sub
+            If ActiveControl Is CmdExit Or ActiveControl Is BtnHeaderClose Then Exit Sub
             If Len(Trim(Txtvou.Text)) = 0 Then
                 e.Cancel = True
                 Exit Sub
@@ -406,7 +406,7 @@ l1:
 
     Private Sub dtpdt_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles dtpdt.Validating
         Try
-            If CmdExit.Focused Or BtnHeaderClose.Focused Then Exit Sub
+            If ActiveControl Is CmdExit Or ActiveControl Is BtnHeaderClose Then Exit Sub
             ' The date must fall in both the accounting year and the entry window. These two
             ' checks cancel silently.
             If dtpdt.Value < m_Sysc.AcStartDate Or dtpdt.Value > m_Sysc.AcEndDate Then

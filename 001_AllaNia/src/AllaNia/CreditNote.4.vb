@@ -29,7 +29,7 @@ Partial Public Class CreditNote
         With Me.Txtaccod
             ' Validation is skipped when focus moves to one of the form's buttons, so the user can
             ' cancel or leave with an invalid account code.
-            If Me.BtnCancel.Focused = True Or btnexit.Focused = True Or BtnCopy.Focused = True Or BtnUpdate.Focused = True Then Exit Sub
+            If ActiveControl Is Me.BtnCancel Or ActiveControl Is btnexit Or ActiveControl Is BtnCopy Or ActiveControl Is BtnUpdate Then Exit Sub
             If Me.ActiveControl?.Name = "BtnPayexit" Then Exit Sub
             CusdataFn.GetAcmas(.Text, Cusdata, DbService1)
             If Cusdata.AcExists Then

@@ -169,7 +169,7 @@ Partial Public Class DCReturn
     Private Sub TxtCrCode_Validating(sender As Object, e As CancelEventArgs) Handles TxtCrCode.Validating
         ' Skipped when focus moves to these buttons, so the user can leave without a valid
         ' customer.
-        If btnexit.Focused Or BtnCopy.Focused Or BtnHeaderClose.Focused Then Exit Sub
+        If ActiveControl Is btnexit Or ActiveControl Is BtnCopy Or ActiveControl Is BtnHeaderClose Then Exit Sub
         ' A blank customer is accepted only when Brcashier = 1.
         If Len(Trim(TxtCrCode.Text)) = 0 And BRdata.Brcashier = 1 Then Exit Sub
         CusdataFn.GetAcmas(TxtCrCode.Text, Cusdata, DbService1)

@@ -75,7 +75,7 @@ Partial Public Class DCReturn
     Private Sub TxtRc_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtRc.Validating
         ' Skipping the check when the exit button or CmdCust has focus lets the user leave, or
         ' open the pending list, without a valid salesman code.
-        If btnexit.Focused Or CmdCust.Focused Then
+        If ActiveControl Is btnexit Or ActiveControl Is CmdCust Then
             Exit Sub
         End If
         Repdatafn.GetRepMas(TxtRc.Text, RepData)

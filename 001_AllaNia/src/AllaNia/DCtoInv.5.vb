@@ -296,7 +296,7 @@ flow:
     End Sub
 
     Private Sub TxtCrCode_Validating(sender As Object, e As CancelEventArgs) Handles TxtCrCode.Validating
-        If BtnCancel.Focused Or btnexit.Focused Or BtnCopy.Focused Or BtnRecall.Focused Or CmbBtyp.Focused Or BtnHeaderClose.Focused Then
+        If ActiveControl Is BtnCancel Or ActiveControl Is btnexit Or ActiveControl Is BtnCopy Or ActiveControl Is BtnRecall Or ActiveControl Is CmbBtyp Or ActiveControl Is BtnHeaderClose Then
             Exit Sub
         End If
         If Len(Trim(TxtCrCode.Text)) = 0 And BRdata.Brcashier = 1 Then Exit Sub

@@ -153,7 +153,7 @@ Partial Public Class DCtoInv
 
     Private Sub TxtCno_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtCno.Validating
         ' No lookup is done while the bill type combo has focus, so the type can be changed first.
-        If CmbCtyp.Focused Then
+        If ActiveControl Is CmbCtyp Then
             Exit Sub
         End If
         ' Skips the lookup when the user is leaving through the exit button or the panel is
@@ -224,7 +224,7 @@ Partial Public Class DCtoInv
     Private Sub TxtRc_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtRc.Validating
         ' Validation is skipped when focus goes to exit or pending customers, so those buttons
         ' still work with an unknown salesman code.
-        If btnexit.Focused Or CmdCust.Focused Then
+        If ActiveControl Is btnexit Or ActiveControl Is CmdCust Then
             Exit Sub
         End If
         Repdatafn.GetRepMas(TxtRc.Text, RepData)

@@ -99,7 +99,7 @@ Public Class DRNote
             If Len(Trim(txtcode.Text)) = 0 Then e.Cancel = True : Exit Sub
             ' The account lookup is skipped while the date picker has focus. The empty check above
             ' still applies.
-            If Dtpdt.Focused = True Then Exit Sub
+            If ActiveControl Is Dtpdt Then Exit Sub
             ' Text containing "|" is replaced by the part after the first "|". Split returns at
             ' least two parts here, so sarr(1) exists.
             If InStr(txtcode.Text, "|") > 0 Then
@@ -747,7 +747,7 @@ NxRec:
                 End If
             ElseIf e.ColumnIndex = 1 Then
                 DgvVehicle.Columns("le_cod").Width = 100
-                If Dtpdt.Focused = True Then Exit Sub
+                If ActiveControl Is Dtpdt Then Exit Sub
                 Dim sarr As Object
                 Dim enteredValue As String
                 enteredValue = RnullS(e.FormattedValue)

@@ -185,7 +185,7 @@ Public Class DispatchUpdater
         Try
             ' Moving to the grid or the Close button skips the lookup, so the user can leave the
             ' box without a valid entry.
-            If Dgvdis.Focused Or BtnExit.Focused Then Exit Sub
+            If ActiveControl Is Dgvdis Or ActiveControl Is BtnExit Then Exit Sub
             Dim codespl
             ' The suggestion text is expected as "name|code". Text without "|" throws on
             ' codespl(1), the exception is swallowed, and the earlier TxtDmCod value is kept.

@@ -475,7 +475,7 @@ Public Class DownloadOrder
 
     End Sub
     Private Sub txtBillNo_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtBillNo.Validating
-        If txtVouNo.Focused Then
+        If ActiveControl Is txtVouNo Then
 
         Else
             If Len(Trim(txtBillNo.Text)) = 0 Then

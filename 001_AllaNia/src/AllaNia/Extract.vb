@@ -68,7 +68,7 @@ Public Class Extract
     End Sub
 
     Private Sub txtBc_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles txtBc.Validating
-        If BtnClose.Focused = True Then Exit Sub
+        If ActiveControl Is BtnClose Then Exit Sub
         ' A blank branch takes every branch.
         LblBc.Text = ""
         If Len(Trim(txtBc.Text)) = 0 Then Exit Sub
@@ -87,7 +87,7 @@ Public Class Extract
     End Sub
 
     Private Sub TxtCode_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles TxtCode.Validating
-        If BtnClose.Focused = True Then Exit Sub
+        If ActiveControl Is BtnClose Then Exit Sub
         LblAcnm.Text = ""
         ' A blank code is let through.
         If Len(Trim(TxtCode.Text)) = 0 Then Exit Sub
@@ -106,7 +106,7 @@ Public Class Extract
     End Sub
 
     Private Sub TxtCodet_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles TxtCodet.Validating
-        If BtnClose.Focused = True Then Exit Sub
+        If ActiveControl Is BtnClose Then Exit Sub
         LblAcnmt.Text = ""
         ' A blank code is let through: the report then takes every account.
         If Len(Trim(TxtCodet.Text)) = 0 Then Exit Sub

@@ -165,7 +165,7 @@ Public Class FreeScheme
     End Sub
     Private Sub txtpmcod_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtpmcod.Validating
         On Error Resume Next
-        If cmbOtyp.Focused Or BtnClose.Focused Then Exit Sub
+        If ActiveControl Is cmbOtyp Or ActiveControl Is BtnClose Then Exit Sub
         ' Codes picked from the suggestion list come as "text|code", and only the second part is
         ' kept.
         If InStr(txtpmcod.Text, "|") > 0 Then
@@ -187,7 +187,7 @@ Public Class FreeScheme
     End Sub
     Private Sub txtname_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtname.Validating
         On Error Resume Next
-        If BtnClose.Focused Then Exit Sub
+        If ActiveControl Is BtnClose Then Exit Sub
         txtname.Tag = ""
         ' Names picked from the suggestion list come as "name|id". The id goes into Tag and the
         ' name stays in the box. Tag is cleared first, so a typed plain name gives Val("") = 0 and

@@ -35,7 +35,7 @@ Public Class GRNCancel
     End Sub
 
     Private Sub txtBranch_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtBranch.Validating
-        If BtnClose.Focused = True Then Exit Sub
+        If ActiveControl Is BtnClose Then Exit Sub
         BrdataFn.GetBrmas(Trim(txtBranch.Text), Brdata, Srv)
         If Brdata.BrExists = False Then
             MsgBox("Invalid Branch")
@@ -46,7 +46,7 @@ Public Class GRNCancel
     End Sub
 
     Private Sub TxtGrn_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtGrn.Validating
-        If BtnClose.Focused = True Or Len(Trim(TxtGrn.Text)) = 0 Then Exit Sub
+        If ActiveControl Is BtnClose Or Len(Trim(TxtGrn.Text)) = 0 Then Exit Sub
         ClearAll()
         RctdataFn.Getgrnhead(Trim(TxtGrn.Text), Trim(txtBranch.Text), RctData)
         If Not RctData.GrnExists Then

@@ -18,7 +18,7 @@ Public Class GlobalStock
     End Sub
 
     Private Sub TxtPc_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtPc.Validating
-        If BtnClose.Focused = True Or Len(Trim(TxtPc.Text)) = 0 Then Exit Sub
+        If ActiveControl Is BtnClose Or Len(Trim(TxtPc.Text)) = 0 Then Exit Sub
         ProDataFn.GetProMas(Trim(TxtPc.Text), ProData)
         If Not ProData.CPM_EXIST Then
             MsgBox("Invalid Product")

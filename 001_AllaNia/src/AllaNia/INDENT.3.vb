@@ -109,7 +109,7 @@ Partial Public Class Indent
     Private Sub txtSupCode_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtSupCode.Validating
         ' Moving to the voucher number field skips the supplier check, so the user can reach it
         ' before a valid supplier is entered.
-        If txtVouNo.Focused Then Exit Sub
+        If ActiveControl Is txtVouNo Then Exit Sub
         ' The supplier is looked up in the branch master and fills the shared Brdata. After this,
         ' Brdata holds the supplier, not the branch.
         BrdataFn.GetBrmas(txtSupCode.Text, Brdata, Srv)

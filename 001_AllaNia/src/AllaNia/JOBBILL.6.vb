@@ -105,7 +105,7 @@ Partial Public Class JOBBILL
     Private Sub TxtCrCode_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtCrCode.Validating
         ' Validation is skipped when focus moves to these controls, so the user can leave without
         ' a valid code.
-        If BtnCancel.Focused Or btnexit.Focused Or BtnCopy.Focused Or CmbBtyp.Focused Or BtnHeaderClose.Focused Then Exit Sub
+        If ActiveControl Is BtnCancel Or ActiveControl Is btnexit Or ActiveControl Is BtnCopy Or ActiveControl Is CmbBtyp Or ActiveControl Is BtnHeaderClose Then Exit Sub
         ' Cashier branches may leave the customer code blank.
         If Len(Trim(TxtCrCode.Text)) = 0 And (BRdata.Brcashier = 1) Then Exit Sub
         If Me.ActiveControl?.Name = "BtnPayexit" Then Exit Sub

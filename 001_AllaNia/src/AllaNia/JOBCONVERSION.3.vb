@@ -237,7 +237,7 @@ Partial Public Class JOBCONVERSION
         On Error Resume Next
         ' Validation is skipped while the date picker has focus, so the user can return to the
         ' date without a valid supplier.
-        If DtpBdt.Focused = True Then Exit Sub
+        If ActiveControl Is DtpBdt Then Exit Sub
         AcdataFn.GetAcmas(txtSupCode.Text, Acdata, DbService1)
         If Acdata.AcExists = False Then
             e.Cancel = True

@@ -156,7 +156,7 @@ Partial Public Class JOBINWARD
         On Error Resume Next
         ' Moving back to the bill number or the date skips the check, so the user is not held in
         ' this field.
-        If txtBillNo.Focused Or DtpBdt.Focused Then Exit Sub
+        If ActiveControl Is txtBillNo Or ActiveControl Is DtpBdt Then Exit Sub
         AcdataFn.GetAcmas(txtSupCode.Text, Acdata, DbService1)
 
         If Not Acdata.AcExists Then
@@ -182,7 +182,7 @@ Partial Public Class JOBINWARD
         On Error Resume Next
         ' Leaving for the voucher number or Exit skips the check, so the user can go back or
         ' leave.
-        If txtVouNo.Focused Or btnexit.Focused Then Exit Sub
+        If ActiveControl Is txtVouNo Or ActiveControl Is btnexit Then Exit Sub
         If Len(Trim(txtBillNo.Text)) = 0 Then
             ErrMsg.SetError(txtBillNo, "Bill No. cannot be blank")
             e.Cancel = True

@@ -335,7 +335,7 @@ Partial Public Class JOBISSUE
     Private Sub TxtCrCode_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtCrCode.Validating
         ' Leaving for the exit or close buttons skips the account check, so the form can close
         ' with a bad code.
-        If btnexit.Focused Or BtnHeaderClose.Focused Then Exit Sub
+        If ActiveControl Is btnexit Or ActiveControl Is BtnHeaderClose Then Exit Sub
         ' A blank customer code is allowed only when the branch cashier flag is 1.
         If Len(Trim(TxtCrCode.Text)) = 0 And BRdata.Brcashier = 1 Then Exit Sub
         If Me.ActiveControl?.Name = "BtnPayexit" Then Exit Sub

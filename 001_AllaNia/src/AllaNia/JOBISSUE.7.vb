@@ -156,7 +156,7 @@ Partial Public Class JOBISSUE
         Dim DS As DataSet = New DataSet
         ' Skips the lookup when the exit or close button has focus, so the form can be left with
         ' an unknown job number.
-        If btnexit.Focused Or BtnHeaderClose.Focused Then
+        If ActiveControl Is btnexit Or ActiveControl Is BtnHeaderClose Then
             Exit Sub
         End If
         Call Jobdatafn.GetJobmas(Trim(TxtJob.Text), Trim(txtBranch.Text), JobData)

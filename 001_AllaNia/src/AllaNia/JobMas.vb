@@ -253,7 +253,7 @@ Public Class JobMas
 
     End Sub
     Private Sub TxtFrom_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtJobNo.Validating
-        If BtnAdd.Focused = True Or BtnEdit.Focused = True Or BtnExit.Focused = True Or txtBranch.Focused = True Then Exit Sub
+        If ActiveControl Is BtnAdd Or ActiveControl Is BtnEdit Or ActiveControl Is BtnExit Or ActiveControl Is txtBranch Then Exit Sub
         JOBDataFn.GetJobmas(Trim(TxtJobNo.Text), Trim(txtBranch.Text), JOBData)
 
         If JOBData.JmExists = False Then
@@ -285,7 +285,7 @@ Public Class JobMas
         If e.KeyCode = Keys.F3 Then m_srchRepMas(TxtRc)
     End Sub
     Private Sub TxtRc_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtRc.Validating
-        If BtnExit.Focused = True Then Exit Sub
+        If ActiveControl Is BtnExit Then Exit Sub
         RepdataFn.GetRepMas(TxtRc.Text, Repdata)
         If Repdata.CRM_EXIST = False Then
             e.Cancel = True
@@ -308,7 +308,7 @@ Public Class JobMas
     End Sub
 
     Private Sub TxtCucod_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtCucod.Validating
-        If BtnExit.Focused = True Then Exit Sub
+        If ActiveControl Is BtnExit Then Exit Sub
         Cusdatafn.GetAcmas(TxtCucod.Text, Cusdata, DbService1)
         If Cusdata.AcExists = True Then
             If Cusdata.Actyp <> "1" Then
@@ -351,7 +351,7 @@ Public Class JobMas
 
     Private Sub TxtJobCod_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtJobCod.Validating
         Try
-            If BtnExit.Focused = True Then Exit Sub
+            If ActiveControl Is BtnExit Then Exit Sub
             TxtJobCod.Text = Prodatafn.GetBarcode(Trim(TxtJobCod.Text), 0, m_BranchCode, "")
             Prodatafn.GetProMas(TxtJobCod.Text, Prodata)
             If Prodata.CPM_EXIST = True Then

@@ -187,7 +187,7 @@ Public Class Journalvoucher
         Try
             ' Leaving through Close or the header close button skips the check, so an empty or
             ' unknown branch does not trap focus.
-            If CmdExit.Focused() Or BtnHeaderClose.Focused() Then Exit Sub
+            If ActiveControl Is CmdExit() Or ActiveControl Is BtnHeaderClose() Then Exit Sub
             If Len(Trim(TxtBc.Text)) = 0 Then
                 e.Cancel = True : Exit Sub
             End If
@@ -516,7 +516,7 @@ Public Class Journalvoucher
 
     Private Sub Txtvou_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Txtvou.Validating
         Try
-            If CmdExit.Focused() Or BtnHeaderClose.Focused() Then Exit Sub
+            If ActiveControl Is CmdExit() Or ActiveControl Is BtnHeaderClose() Then Exit Sub
             If Len(Trim(Txtvou.Text)) = 0 Then
                 e.Cancel = True : Exit Sub
             End If
@@ -554,7 +554,7 @@ Public Class Journalvoucher
 #Region "dtpdt_validating"
     Private Sub dtpdt_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles dtpdt.Validating
         Try
-            If CmdExit.Focused() Or BtnHeaderClose.Focused() Then Exit Sub
+            If ActiveControl Is CmdExit() Or ActiveControl Is BtnHeaderClose() Then Exit Sub
             ' The date must lie in the accounting year and in the entry window, and the back-day
             ' limit also applies. Each failure keeps focus on the date.
             If Format(dtpdt.Value, "yyyy-MM-dd") < Format(m_Sysc.AcStartDate, "yyyy-MM-dd") Or Format(dtpdt.Value, "yyyy-MM-dd") > Format(m_Sysc.AcEndDate, "yyyy-MM-dd") Then

@@ -160,7 +160,7 @@ Partial Public Class LPONEW
         Dim vbal As Double = 0
         ' Supplier checks are skipped when focus has gone to txtVouNo, so the user can leave the
         ' supplier field to pick a voucher.
-        If txtVouNo.Focused Then
+        If ActiveControl Is txtVouNo Then
             Exit Sub
         End If
         Call SupdataFn.GetAcmas(txtSupCode.Text, Supdata, Srv)

@@ -329,7 +329,7 @@ Public Class Ledger
         Try
             ' Validation is skipped while the date pickers or branch box have focus, so those
             ' fields can be changed before a valid account is entered.
-            If MskDtf.Focused Or MskDtt.Focused Or txtBc.Focused Then Exit Sub
+            If ActiveControl Is MskDtf Or ActiveControl Is MskDtt Or ActiveControl Is txtBc Then Exit Sub
             ' Suggestions are expected to carry the account code after the first "|". Without a
             ' "|", ld(1) throws, the handler swallows it, and the text stays as typed with no
             ' lookup.

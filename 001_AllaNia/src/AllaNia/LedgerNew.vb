@@ -413,7 +413,7 @@ Public Class LedgerNew
         Try
             ' Validation is skipped when focus moves to Close, so the form can still be closed
             ' with an invalid entry.
-            If Me.BtnClose.Focused = True Then Exit Sub
+            If ActiveControl Is Me.BtnClose Then Exit Sub
             ' A blank branch passes validation and loads all branches.
             If Len(Trim(txtBc.Text)) = 0 Then
                 Exit Sub
@@ -779,7 +779,7 @@ Public Class LedgerNew
         Try
             ' Moving to the dates or the branch skips validation, so those can be set before an
             ' account is chosen.
-            If Me.MskDtf.Focused = True Or Me.MskDtt.Focused = True Or Me.txtBc.Focused = True Then
+            If ActiveControl Is Me.MskDtf Or ActiveControl Is Me.MskDtt Or ActiveControl Is Me.txtBc Then
                 Exit Sub
             End If
             Dim ts
@@ -894,7 +894,7 @@ Public Class LedgerNew
     End Sub
 
     Private Sub TxtUnit_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles TxtUnit.Validating
-        If Me.BtnClose.Focused = True Then Exit Sub
+        If ActiveControl Is Me.BtnClose Then Exit Sub
         If Len(Trim(TxtUnit.Text)) = 0 Then
             Exit Sub
         End If

@@ -163,7 +163,7 @@ Public Class LocReturn
     ''' unknown code cancels, which keeps focus in the box.
     ''' </summary>
     Private Sub TxtCrCode_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtCrCode.Validating
-        If btnexit.Focused = True Then Exit Sub
+        If ActiveControl Is btnexit Then Exit Sub
         If Len(Trim(TxtCrCode.Text)) = 0 Then Exit Sub
         CusdataFn.GetLOCATION(TxtCrCode.Text, Cusdata)
         If Cusdata.Locexist = True Then
@@ -214,7 +214,7 @@ Public Class LocReturn
     ''' after it.
     ''' </summary>
     Private Sub TxtRc_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtRc.Validating
-        If btnexit.Focused = True Then Exit Sub
+        If ActiveControl Is btnexit Then Exit Sub
         Repdatafn.GetRepMas(Me.TxtRc.Text, RepData)
         If Not RepData.CRM_EXIST Then
             e.Cancel = True

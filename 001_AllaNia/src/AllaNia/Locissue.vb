@@ -119,7 +119,7 @@ Public Class Locissue
 
     ''' <summary>A saved issue's number loads it; one already updated can no longer be saved or updated.</summary>
     Private Sub TxtVno_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtVno.Validating
-        If btnexit.Focused = True Then Exit Sub
+        If ActiveControl Is btnexit Then Exit Sub
         If Val(TxtVno.Text) = 0 Then e.Cancel = True : Exit Sub
         LocissDataFn.GetLocissue(Val(TxtVno.Text), Trim(txtBranch.Text), LocissData, Dt)
         Editing = LocissData.Exists
@@ -140,7 +140,7 @@ Public Class Locissue
     End Sub
 
     Private Sub TxtCrCode_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtCrCode.Validating
-        If btnexit.Focused = True Then Exit Sub
+        If ActiveControl Is btnexit Then Exit Sub
         If Len(Trim(TxtCrCode.Text)) = 0 Then Exit Sub
         CusdataFn.GetLOCATION(TxtCrCode.Text, Cusdata)
         If Cusdata.Locexist = True Then
@@ -156,7 +156,7 @@ Public Class Locissue
     End Sub
 
     Private Sub TxtRc_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtRc.Validating
-        If btnexit.Focused = True Then Exit Sub
+        If ActiveControl Is btnexit Then Exit Sub
         If Len(Trim(TxtRc.Text)) = 0 Then Exit Sub
         Repdatafn.GetRepMas(Me.TxtRc.Text, RepData)
         If Not RepData.CRM_EXIST Then

@@ -54,7 +54,7 @@ Public Class Minus
     End Sub
 
     Private Sub txtBranch_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtBranch.Validating
-        If BtnClose.Focused = True Then Exit Sub
+        If ActiveControl Is BtnClose Then Exit Sub
         BrdataFn.GetBrmas(Trim(txtBranch.Text), Brdata, Srv)
         If Brdata.BrExists = False Then
             MsgBox("Invalid Branch")

@@ -605,7 +605,7 @@ Public Class NarLedNew
         Try
             ' Moving to a date or branch field skips the account check, so those can be edited
             ' with no valid code entered.
-            If MskDtf.Focused = True Or MskDtt.Focused = True Or txtBc.Focused = True Then Exit Sub
+            If ActiveControl Is MskDtf Or ActiveControl Is MskDtt Or ActiveControl Is txtBc Then Exit Sub
             Dim Pos
             ' Takes the text after the first "|", as in the autocomplete entries. Text with no "|"
             ' makes Pos(1) throw, and the Catch then leaves the text and label unchanged without

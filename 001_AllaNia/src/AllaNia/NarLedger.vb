@@ -383,7 +383,7 @@ Public Class NarLedger
             End If
             ' Moving to the date or branch fields skips the lookup, so those can be edited while
             ' the code is still unchecked. An empty code is always accepted.
-            If MskDtf.Focused Or MskDtt.Focused Or txtBc.Focused Then
+            If ActiveControl Is MskDtf Or ActiveControl Is MskDtt Or ActiveControl Is txtBc Then
                 Exit Sub
             End If
             AcdataFn.GetAcmas(TxtCode.Text, Acdata, DbService1)

@@ -70,7 +70,7 @@ Public Class OfferLink
     End Sub
 
     Private Sub txtname_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtname.Validating
-        If BtnClose.Focused Then Exit Sub
+        If ActiveControl Is BtnClose Then Exit Sub
         ' Names picked from the suggestion list come as "name|id", as in the Offer Master.
         If InStr(txtname.Text, "|") > 0 Then
             Dim arr = Split(txtname.Text, "|")

@@ -153,7 +153,7 @@ Public Class Opvoucher
         Try
 
 
-            If CmdExit.Focused Or BtnHeaderClose.Focused Then Exit Sub
+            If ActiveControl Is CmdExit Or ActiveControl Is BtnHeaderClose Then Exit Sub
             If Len(Trim(TxtBc.Text)) = 0 Then
                 e.Cancel = True
                 Exit Sub
@@ -485,7 +485,7 @@ Public Class Opvoucher
 
     Private Sub Txtvou_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Txtvou.Validating
         Try
-            If CmdExit.Focused Or BtnHeaderClose.Focused Then Exit Sub
+            If ActiveControl Is CmdExit Or ActiveControl Is BtnHeaderClose Then Exit Sub
             If Len(Trim(Txtvou.Text)) = 0 Then
                 e.Cancel = True
                 Exit Sub
@@ -523,7 +523,7 @@ Public Class Opvoucher
     End Sub
     Private Sub dtpdt_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles dtpdt.Validating
         Try
-            If CmdExit.Focused Or BtnHeaderClose.Focused Then Exit Sub
+            If ActiveControl Is CmdExit Or ActiveControl Is BtnHeaderClose Then Exit Sub
 
             If dtpdt.Value >= m_Sysc.AcStartDate Then
                 e.Cancel = True

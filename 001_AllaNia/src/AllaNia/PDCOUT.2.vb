@@ -134,7 +134,7 @@ Partial Public Class PDCOUT
         Try
             ' Validation is skipped when exit or close has focus, so the user can leave with a
             ' blank or invalid field.
-            If CmdExit.Focused = True Or BtnHeaderClose.Focused = True Then Exit Sub
+            If ActiveControl Is CmdExit Or ActiveControl Is BtnHeaderClose Then Exit Sub
             If Len(Trim(TxtCode.Text)) = 0 Then e.Cancel = True : Exit Sub
             AcdataFn.GetAcmas(Trim(TxtCode.Text), Acdata, DbService1)
             If Acdata.AcExists = False Then
@@ -176,7 +176,7 @@ Partial Public Class PDCOUT
 
     Private Sub TxtBc_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtBc.Validating
         Try
-            If CmdExit.Focused = True Or BtnHeaderClose.Focused = True Then Exit Sub
+            If ActiveControl Is CmdExit Or ActiveControl Is BtnHeaderClose Then Exit Sub
             If Len(Trim(TxtBc.Text)) = 0 Then e.Cancel = True : Exit Sub
             BrdataFn.GetBrmas(Trim(TxtBc.Text), Brdata, DbService1)
             If Brdata.BrExists = False Then

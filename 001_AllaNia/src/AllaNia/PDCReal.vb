@@ -60,7 +60,7 @@ Partial Public Class PDCReal
 
     Private Sub TxtBc_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtBc.Validating
         Try
-            If CmdExit.Focused = True Then Exit Sub
+            If ActiveControl Is CmdExit Then Exit Sub
             If Len(Trim(TxtBc.Text)) = 0 Then e.Cancel = True : Exit Sub
             BrdataFn.GetBrmas(Trim(TxtBc.Text), Brdata, DbService1)
             If Brdata.BrExists = False Then
@@ -84,7 +84,7 @@ Partial Public Class PDCReal
 
     Private Sub TxtBank_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtBank.Validating
         Try
-            If CmdExit.Focused = True Then Exit Sub
+            If ActiveControl Is CmdExit Then Exit Sub
             If Len(Trim(TxtBank.Text)) = 0 Then e.Cancel = True : Exit Sub
             AcdataFn.GetAcmas(Trim(TxtBank.Text), Acdata, DbService1)
             If Acdata.AcExists = False Then

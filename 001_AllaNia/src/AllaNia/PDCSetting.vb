@@ -58,7 +58,7 @@ Partial Public Class PDCSetting
 
     Private Sub TxtBank_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtBank.Validating
         Try
-            If CmdExit.Focused Then Exit Sub
+            If ActiveControl Is CmdExit Then Exit Sub
             If Not Get_Account(TxtBank, LblBank) Then
                 e.Cancel = True
                 Exit Sub
@@ -76,12 +76,12 @@ Partial Public Class PDCSetting
     End Sub
 
     Private Sub TxtIn_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtIn.Validating
-        If CmdExit.Focused Then Exit Sub
+        If ActiveControl Is CmdExit Then Exit Sub
         If Not Get_Account(TxtIn, LblIn) Then e.Cancel = True
     End Sub
 
     Private Sub TxtOut_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtOut.Validating
-        If CmdExit.Focused Then Exit Sub
+        If ActiveControl Is CmdExit Then Exit Sub
         If Not Get_Account(TxtOut, LblOut) Then e.Cancel = True
     End Sub
 

@@ -410,7 +410,7 @@ Partial Public Class POSNEW
     Private Sub TxtRc_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles TxtRc.Validating
         ' Validation is skipped when Close has focus, so an invalid code cannot trap the user on
         ' the form.
-        If BtnClose.Focused = True Then Exit Sub
+        If ActiveControl Is BtnClose Then Exit Sub
         Repdatafn.GetRepMas(TxtRc.Text, RepData)
         If RepData.CRM_EXIST = False Then
             ' Cancelling keeps focus here until a known code is entered.

@@ -251,7 +251,7 @@ Partial Public Class POSNEW
         Dim cPmProperty, cPmManDt, nQty As String
         Dim dt As New DataTable
 
-        If AltCash.Visible = True Or ActiveControl Is BtnHd Or ActiveControl Is TxtSrpaycardno Or ActiveControl Is CmdSrpay Or ActiveControl Is CmdSrpay Or ActiveControl Is TxtCrCode Or ActiveControl Is CmdCust Or ActiveControl Is BtnUpdate Or ActiveControl Is BtnSave Or ActiveControl Is BtnCancel Or ActiveControl Is BtnCopy Or DgvItem.Focused Or ActiveControl Is BtnPayCash Or ActiveControl Is BtnPayCard Or ActiveControl Is BtnPayOther Or GrpCancel.Visible = True Then Exit Sub
+        If AltCash.Visible = True Or ActiveControl Is BtnHd Or ActiveControl Is TxtSrpaycardno Or ActiveControl Is CmdSrpay Or ActiveControl Is CmdSrpay Or ActiveControl Is TxtCrCode Or ActiveControl Is CmdCust Or ActiveControl Is BtnUpdate Or ActiveControl Is BtnSave Or ActiveControl Is BtnCancel Or ActiveControl Is BtnCopy Or ActiveControl Is DgvItem Or ActiveControl Is BtnPayCash Or ActiveControl Is BtnPayCard Or ActiveControl Is BtnPayOther Or GrpCancel.Visible = True Then Exit Sub
 
 
         ' An empty code keeps focus in the code box.

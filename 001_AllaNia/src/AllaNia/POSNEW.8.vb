@@ -43,10 +43,10 @@ Partial Public Class POSNEW
 
     ' Validating runs after focus has moved, so a focused keypad key means the cashier is still
     ' typing through the on-screen keypad. The bill lookup waits until focus goes elsewhere.
-    If CmdOk.Focused Or CmdPoint.Focused Or Cmd0.Focused Or Cmd00.Focused Or
-       cmd1.Focused Or Cmd2.Focused Or Cmd3.Focused Or
-       cmd4.Focused Or Cmd5.Focused Or Cmd6.Focused Or Cmd7.Focused Or cmd8.Focused Or
-       cmd9.Focused Or CmdClear.Focused Then
+    If ActiveControl Is CmdOk Or ActiveControl Is CmdPoint Or ActiveControl Is Cmd0 Or ActiveControl Is Cmd00 Or
+       ActiveControl Is cmd1 Or ActiveControl Is Cmd2 Or ActiveControl Is Cmd3 Or
+       ActiveControl Is cmd4 Or ActiveControl Is Cmd5 Or ActiveControl Is Cmd6 Or ActiveControl Is Cmd7 Or ActiveControl Is cmd8 Or
+       ActiveControl Is cmd9 Or ActiveControl Is CmdClear Then
       Exit Sub
     End If
 
@@ -171,16 +171,16 @@ Partial Public Class POSNEW
 
     ' Keypad keys take focus while typing, so the customer lookup is skipped until focus leaves
     ' for some other control.
-    If CmdOk.Focused Or CmdPoint.Focused Or Cmd0.Focused Or Cmd00.Focused Or
-       cmd1.Focused Or Cmd2.Focused Or Cmd3.Focused Or
-       cmd4.Focused Or Cmd5.Focused Or Cmd6.Focused Or Cmd7.Focused Or cmd8.Focused Or
-       cmd9.Focused Or CmdClear.Focused Then
+    If ActiveControl Is CmdOk Or ActiveControl Is CmdPoint Or ActiveControl Is Cmd0 Or ActiveControl Is Cmd00 Or
+       ActiveControl Is cmd1 Or ActiveControl Is Cmd2 Or ActiveControl Is Cmd3 Or
+       ActiveControl Is cmd4 Or ActiveControl Is Cmd5 Or ActiveControl Is Cmd6 Or ActiveControl Is Cmd7 Or ActiveControl Is cmd8 Or
+       ActiveControl Is cmd9 Or ActiveControl Is CmdClear Then
       Exit Sub
     End If
 
     ' Moving to close, print, cash paid or the grid must not force a lookup or cancel the focus
     ' change.
-    If CmdCloseHd.Focused Or CmdPrintHd.Focused Or TxtCashPaidHd.Focused Or DgvHd.Focused Then Exit Sub
+    If ActiveControl Is CmdCloseHd Or ActiveControl Is CmdPrintHd Or ActiveControl Is TxtCashPaidHd Or ActiveControl Is DgvHd Then Exit Sub
 
     CusdataFn.GetAcmas(Trim(TxtSodHd.Text), Cusdata, Srv)
     If Cusdata.Cuexists = False Then

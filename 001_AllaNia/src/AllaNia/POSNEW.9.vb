@@ -293,7 +293,7 @@ Partial Public Class POSNEW
   Private Sub TxtCreditCode_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtCreditCode.Validating
     ' Skips the lookup when focus is moving to the search or exit button, so the user can leave
     ' without a valid code.
-    If BtnCussrch.Focused Or BtnCreditExit.Focused Then Exit Sub
+    If ActiveControl Is BtnCussrch Or ActiveControl Is BtnCreditExit Then Exit Sub
 
     ' The entry is tried first as a mobile lookup. On a match the box is rewritten with the
     ' account code. Otherwise it is tried as an account code. If neither finds an account, the
@@ -460,7 +460,7 @@ Partial Public Class POSNEW
   End Sub
 
   Private Sub TxtCreditCodeHd_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtCreditCodeHd.Validating
-    If BtncusrchHd.Focused Or BtnCreditHdExit.Focused Then Exit Sub
+    If ActiveControl Is BtncusrchHd Or ActiveControl Is BtnCreditHdExit Then Exit Sub
 
     ' Same two-step lookup as the main credit code: mobile first, then account code. Here the
     ' typed text is kept as entered.

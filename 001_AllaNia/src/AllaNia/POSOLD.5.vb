@@ -195,22 +195,22 @@ Partial Public Class POSOLD
 
         ' Validation is skipped while focus moves to these buttons and panels, so they can act
         ' without a valid product code being entered first.
-        If PanelEDIT.Visible Or BtnCashdraw.Focused = True Then Exit Sub
-        If BtnFav1.Focused = True Or BtnFav2.Focused = True Or Btnfav3.Focused = True Or Btnfav4.Focused = True Or BtnFav5.Focused = True Or BtnRight.Focused = True Then Exit Sub
+        If PanelEDIT.Visible Or ActiveControl Is BtnCashdraw Then Exit Sub
+        If ActiveControl Is BtnFav1 Or ActiveControl Is BtnFav2 Or ActiveControl Is Btnfav3 Or ActiveControl Is Btnfav4 Or ActiveControl Is BtnFav5 Or ActiveControl Is BtnRight Then Exit Sub
         If PnlSub2.Visible = True Then Exit Sub
-        If BtnCost.Focused = True Or BtnClose.Focused = True Or BtnCheckOffer.Focused = True Or TxtMobile.Focused = True Then Exit Sub
-        If BtnLeft.Focused = True Then Exit Sub
-        If CmdOk.Focused = True Or CmdPoint.Focused = True Then Exit Sub
-        If Cmd0.Focused = True Or Cmd00.Focused = True Or cmd1.Focused = True Or Cmd2.Focused = True Or Cmd3.Focused = True Then Exit Sub
-        If cmd4.Focused = True Or Cmd5.Focused = True Or Cmd6.Focused = True Or Cmd7.Focused = True Then Exit Sub
-        If cmd8.Focused = True Or cmd9.Focused = True Or CmdClear.Focused = True Then Exit Sub
+        If ActiveControl Is BtnCost Or ActiveControl Is BtnClose Or ActiveControl Is BtnCheckOffer Or ActiveControl Is TxtMobile Then Exit Sub
+        If ActiveControl Is BtnLeft Then Exit Sub
+        If ActiveControl Is CmdOk Or ActiveControl Is CmdPoint Then Exit Sub
+        If ActiveControl Is Cmd0 Or ActiveControl Is Cmd00 Or ActiveControl Is cmd1 Or ActiveControl Is Cmd2 Or ActiveControl Is Cmd3 Then Exit Sub
+        If ActiveControl Is cmd4 Or ActiveControl Is Cmd5 Or ActiveControl Is Cmd6 Or ActiveControl Is Cmd7 Then Exit Sub
+        If ActiveControl Is cmd8 Or ActiveControl Is cmd9 Or ActiveControl Is CmdClear Then Exit Sub
         Dt = New DataTable
-        If AltCash.Visible = True Or BtnHd.Focused = True Or TxtSrpaycardno.Focused = True Or CmdSrpay.Focused = True Then Exit Sub
-        If CmdSrpay.Focused = True Then Exit Sub
-        If TxtCrCode.Focused = True Or CmdCust.Focused = True Then Exit Sub
-        If BtnUpdate.Focused = True Or BtnSave.Focused = True Or BtnCancel.Focused = True Then Exit Sub
-        If BtnCopy.Focused = True Or DgvItem.Focused = True Or BtnPayCash.Focused = True Then Exit Sub
-        If BtnPayCard.Focused = True Or BtnPayOther.Focused = True Or GrpCancel.Visible = True Then Exit Sub
+        If AltCash.Visible = True Or ActiveControl Is BtnHd Or ActiveControl Is TxtSrpaycardno Or ActiveControl Is CmdSrpay Then Exit Sub
+        If ActiveControl Is CmdSrpay Then Exit Sub
+        If ActiveControl Is TxtCrCode Or ActiveControl Is CmdCust Then Exit Sub
+        If ActiveControl Is BtnUpdate Or ActiveControl Is BtnSave Or ActiveControl Is BtnCancel Then Exit Sub
+        If ActiveControl Is BtnCopy Or ActiveControl Is DgvItem Or ActiveControl Is BtnPayCash Then Exit Sub
+        If ActiveControl Is BtnPayCard Or ActiveControl Is BtnPayOther Or GrpCancel.Visible = True Then Exit Sub
 
         ' An empty code cancels validation, which keeps focus in the code box.
         If Len(Trim(TxtPc.Text)) = 0 Then

@@ -53,7 +53,7 @@ Partial Public Class POSOLD
     Private Sub TxtSod_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
         ' Moving to any payment control skips the customer lookup. Only leaving towards the detail
         ' fields triggers it.
-        If Me.TxtCashPaid.Focused Or Me.BtnCash.Focused Or Me.BtnHome.Focused Or Me.BtnCard.Focused Or Me.BtnPinelab.Focused Or Me.DgvPay.Focused Or Me.BtnDis.Focused Or Me.BtnCashOk.Focused Or Me.BtnRedeem.Focused Or Me.CmdSr.Focused Or Me.BtnCashExit.Focused Then
+        If ActiveControl Is Me.TxtCashPaid Or ActiveControl Is Me.BtnCash Or ActiveControl Is Me.BtnHome Or ActiveControl Is Me.BtnCard Or ActiveControl Is Me.BtnPinelab Or ActiveControl Is Me.DgvPay Or ActiveControl Is Me.BtnDis Or ActiveControl Is Me.BtnCashOk Or ActiveControl Is Me.BtnRedeem Or ActiveControl Is Me.CmdSr Or ActiveControl Is Me.BtnCashExit Then
             Exit Sub
         End If
         CusdataFn.GetAcmas(Trim(TxtSod.Text), Cusdata, Srv)
@@ -138,13 +138,13 @@ Partial Public Class POSOLD
     End Sub
 
     Private Sub TxtCno_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
-        If Me.CmbCtyp.Focused Then Exit Sub
+        If ActiveControl Is Me.CmbCtyp Then Exit Sub
         ' Leaving to the exit button, or with the copy panel hidden, skips the lookup so the panel
         ' can close.
         If Me.ActiveControl?.Name = "BtnCopyExit" Or GrpCopy.Visible = False Then Exit Sub
         ' Keypad buttons take focus while being pressed, so validation is skipped here. Otherwise
         ' a partly entered bill number would be looked up.
-        If Me.CmdOk.Focused Or Me.CmdPoint.Focused Or Me.Cmd0.Focused Or Me.Cmd00.Focused Or Me.cmd1.Focused Or Me.Cmd2.Focused Or Me.Cmd3.Focused Or Me.cmd4.Focused Or Me.Cmd5.Focused Or Me.Cmd6.Focused Or Me.Cmd7.Focused Or Me.cmd8.Focused Or Me.cmd9.Focused Or Me.CmdClear.Focused Then Exit Sub
+        If ActiveControl Is Me.CmdOk Or ActiveControl Is Me.CmdPoint Or ActiveControl Is Me.Cmd0 Or ActiveControl Is Me.Cmd00 Or ActiveControl Is Me.cmd1 Or ActiveControl Is Me.Cmd2 Or ActiveControl Is Me.Cmd3 Or ActiveControl Is Me.cmd4 Or ActiveControl Is Me.Cmd5 Or ActiveControl Is Me.Cmd6 Or ActiveControl Is Me.Cmd7 Or ActiveControl Is Me.cmd8 Or ActiveControl Is Me.cmd9 Or ActiveControl Is Me.CmdClear Then Exit Sub
         Billdata.Billno = Trim(Me.TxtCno.Text)
         ' SelectedIndex is zero-based, so the first bill type becomes "1". Str puts a leading
         ' space before a positive number, and Trim removes it.
@@ -434,7 +434,7 @@ Partial Public Class POSOLD
     End Sub
 
     Private Sub TxtHdBillno_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
-        If Me.CmdOk.Focused Or Me.CmdPoint.Focused Or Me.Cmd0.Focused Or Me.Cmd00.Focused Or Me.cmd1.Focused Or Me.Cmd2.Focused Or Me.Cmd3.Focused Or Me.cmd4.Focused Or Me.Cmd5.Focused Or Me.Cmd6.Focused Or Me.Cmd7.Focused Or Me.cmd8.Focused Or Me.cmd9.Focused Or Me.CmdClear.Focused Then Exit Sub
+        If ActiveControl Is Me.CmdOk Or ActiveControl Is Me.CmdPoint Or ActiveControl Is Me.Cmd0 Or ActiveControl Is Me.Cmd00 Or ActiveControl Is Me.cmd1 Or ActiveControl Is Me.Cmd2 Or ActiveControl Is Me.Cmd3 Or ActiveControl Is Me.cmd4 Or ActiveControl Is Me.Cmd5 Or ActiveControl Is Me.Cmd6 Or ActiveControl Is Me.Cmd7 Or ActiveControl Is Me.cmd8 Or ActiveControl Is Me.cmd9 Or ActiveControl Is Me.CmdClear Then Exit Sub
         ' Closing the panel must not trigger the balance lookup.
         If Me.ActiveControl?.Name = "CmdCloseHd" Then Exit Sub
         BilldataFn.GetHdBalance(Trim(TxtHdBillno.Text), m_LogedinUser, Billdata)
@@ -546,9 +546,9 @@ Partial Public Class POSOLD
     End Sub
 
     Private Sub TxtSodHd_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
-        If Me.CmdOk.Focused Or Me.CmdPoint.Focused Or Me.Cmd0.Focused Or Me.Cmd00.Focused Or Me.cmd1.Focused Or Me.Cmd2.Focused Or Me.Cmd3.Focused Or Me.cmd4.Focused Or Me.Cmd5.Focused Or Me.Cmd6.Focused Or Me.Cmd7.Focused Or Me.cmd8.Focused Or Me.cmd9.Focused Or Me.CmdClear.Focused Then Exit Sub
+        If ActiveControl Is Me.CmdOk Or ActiveControl Is Me.CmdPoint Or ActiveControl Is Me.Cmd0 Or ActiveControl Is Me.Cmd00 Or ActiveControl Is Me.cmd1 Or ActiveControl Is Me.Cmd2 Or ActiveControl Is Me.Cmd3 Or ActiveControl Is Me.cmd4 Or ActiveControl Is Me.Cmd5 Or ActiveControl Is Me.Cmd6 Or ActiveControl Is Me.Cmd7 Or ActiveControl Is Me.cmd8 Or ActiveControl Is Me.cmd9 Or ActiveControl Is Me.CmdClear Then Exit Sub
         ' Leaving to the close, print, cash or grid controls skips the customer check.
-        If Me.CmdCloseHd.Focused Or Me.CmdPrintHd.Focused Or Me.TxtCashPaidHd.Focused Or Me.DgvHd.Focused Then Exit Sub
+        If ActiveControl Is Me.CmdCloseHd Or ActiveControl Is Me.CmdPrintHd Or ActiveControl Is Me.TxtCashPaidHd Or ActiveControl Is Me.DgvHd Then Exit Sub
         CusdataFn.GetAcmas(Trim(TxtSodHd.Text), Cusdata, Srv)
         If Not Cusdata.Cuexists Then
             e.Cancel = True

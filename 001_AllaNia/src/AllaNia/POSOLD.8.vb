@@ -696,7 +696,7 @@ Partial Public Class POSOLD
     Private Sub TxtCreditCode_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
         ' No lookup is done when focus moves to the search or exit button, so the user can leave
         ' without a valid code.
-        If BtnCussrch.Focused Or BtnCreditExit.Focused Then Exit Sub
+        If ActiveControl Is BtnCussrch Or ActiveControl Is BtnCreditExit Then Exit Sub
         ' The text is first tried as a mobile number. A match replaces it with the account code.
         CusdataFn.GetAcmasMOBILE(TxtCreditCode.Text, Cusdata, Srv)
         If Cusdata.AcExists = True Then

@@ -26,7 +26,7 @@ Public Class PackChange
     End Sub
 
     Private Sub txtBranch_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtBranch.Validating
-        If BtnClose.Focused = True Then Exit Sub
+        If ActiveControl Is BtnClose Then Exit Sub
         BrdataFn.GetBrmas(Trim(txtBranch.Text), Brdata, Srv)
         If Brdata.BrExists = False Then
             MsgBox("Invalid Branch")
@@ -41,7 +41,7 @@ Public Class PackChange
     End Sub
 
     Private Sub TxtPc_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtPc.Validating
-        If BtnClose.Focused = True Or Len(Trim(TxtPc.Text)) = 0 Then Exit Sub
+        If ActiveControl Is BtnClose Or Len(Trim(TxtPc.Text)) = 0 Then Exit Sub
         ProDataFn.GetProMas(Trim(TxtPc.Text), ProData)
         If Not ProData.CPM_EXIST Then
             MsgBox("Invalid Product")

@@ -136,7 +136,7 @@ Partial Public Class Paymentvoucher
         Try
             ' Validation is skipped when the exit or close button has focus, so the user can leave
             ' with an invalid field.
-            If CmdExit.Focused Or BtnHeaderClose.Focused Then
+            If ActiveControl Is CmdExit Or ActiveControl Is BtnHeaderClose Then
                 Exit Sub
             End If
             If Len(Trim(TxtCode.Text)) = 0 Then
@@ -196,7 +196,7 @@ Partial Public Class Paymentvoucher
     Private Sub TxtBc_Validating(sender As Object, e As CancelEventArgs) Handles TxtBc.Validating
         Try
             ' Validation is skipped for the exit buttons, as in TxtCode_Validating.
-            If CmdExit.Focused Or BtnHeaderClose.Focused Then
+            If ActiveControl Is CmdExit Or ActiveControl Is BtnHeaderClose Then
                 Exit Sub
             End If
 

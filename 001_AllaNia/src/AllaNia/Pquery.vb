@@ -271,7 +271,7 @@ Partial Public Class Pquery
     Private Sub txtcode_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles txtcode.Validating
         ' Leaving the field for the exit button skips validation, so the form can close with an
         ' empty or unknown code.
-        If btnexit.Focused Then Exit Sub
+        If ActiveControl Is btnexit Then Exit Sub
         ' An empty code cancels validation, which keeps focus in txtcode.
         If Len(Trim(txtcode.Text)) = 0 Then
             e.Cancel = True

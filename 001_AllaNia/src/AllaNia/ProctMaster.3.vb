@@ -422,7 +422,7 @@ Partial Public Class ProctMaster
         Dim tstp As String = ""
         ' Focus can leave for exit, new-code or Button5 without a code, so the user is not trapped
         ' in this field.
-        If BtnExit.Focused = True Or BtnNewcode.Focused = True Or Button5.Focused = True Then Exit Sub
+        If ActiveControl Is BtnExit Or ActiveControl Is BtnNewcode Or ActiveControl Is Button5 Then Exit Sub
         ' An empty code keeps focus in the field.
         If Len(Trim(TxtCode.Text)) = 0 Then e.Cancel = True : Exit Sub
         ' A typed barcode is replaced by its product code, cut to 15 characters, before the master

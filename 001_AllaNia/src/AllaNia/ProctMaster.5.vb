@@ -525,7 +525,7 @@ Partial Public Class ProctMaster
     Private Sub Txtbarcode_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Txtbarcode.Validating
         ' When focus has moved to Button5, which closes the form, the duplicate check is skipped
         ' so a pending barcode cannot stop the window from closing.
-        If Button5.Focused Then Exit Sub
+        If ActiveControl Is Button5 Then Exit Sub
         If Trim(Txtbarcode.Text) = "" Then Exit Sub
         ' The barcode is uppercased before the lookup so that it compares equally with the
         ' uppercased code at 489.

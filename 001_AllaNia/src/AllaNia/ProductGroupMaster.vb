@@ -80,7 +80,7 @@ Public Class ProductGroupMaster
     End Sub
 
     Private Sub TxtCode_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtCode.Validating
-        If Cmdexit.Focused Or Button1.Focused Then Exit Sub
+        If ActiveControl Is Cmdexit Or ActiveControl Is Button1 Then Exit Sub
         If Len(Trim(TxtCode.Text)) = 0 Then
             e.Cancel = True
             Exit Sub

@@ -146,7 +146,7 @@ Public Class ProductSubCat
 
         ' Validation is skipped when the focus is on a close, minimize or restore button, so the
         ' user can leave without a valid code.
-        If btnexit.Focused = True Or Button5.Focused = True Or Button7.Focused = True Or Button8.Focused = True Then
+        If ActiveControl Is btnexit Or ActiveControl Is Button5 Or ActiveControl Is Button7 Or ActiveControl Is Button8 Then
             Exit Sub
         End If
         ' An empty code keeps the focus in the code box.

@@ -172,7 +172,7 @@ Partial Public Class Purchase
         ' Validation is skipped while the order picker is open, when focus has moved to the
         ' supplier code, or when no order number is entered.
         If GrpOrd.Visible = True Then Exit Sub
-        If txtSupCode.Focused Then Exit Sub
+        If ActiveControl Is txtSupCode Then Exit Sub
         If Trim(TxtOrdno.Text) = "" Then Exit Sub
 
         ' GetLPO fills Orddata and Dt. The lines are loaded only when Orddata reports that the

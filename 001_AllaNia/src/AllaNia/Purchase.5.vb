@@ -213,7 +213,7 @@ Partial Public Class Purchase
     Private Sub txtSupCode_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtSupCode.Validating
         On Error Resume Next
         ' No supplier lookup runs while the bill number, bill date or exit button has focus.
-        If txtBillNo.Focused Or DtpBdt.Focused Or btnexit.Focused Then Exit Sub
+        If ActiveControl Is txtBillNo Or ActiveControl Is DtpBdt Or ActiveControl Is btnexit Then Exit Sub
         AcdataFn.GetAcmas(txtSupCode.Text, Acdata, DbService1)
         If Not Acdata.AcExists Then
             m_SrchAcmas(txtSupCode, "ac_untyp in ('SC','CA')")

@@ -378,7 +378,7 @@ Partial Public Class Purchase
     Private Sub AcGrid_CellValidating(sender As Object, e As DataGridViewCellValidatingEventArgs) Handles AcGrid.CellValidating
         ' This check comes before On Error so that leaving through the exit button skips account
         ' validation.
-        If CmdIexit.Focused Then Exit Sub
+        If ActiveControl Is CmdIexit Then Exit Sub
 
         On Error Resume Next
 

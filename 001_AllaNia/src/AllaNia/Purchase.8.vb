@@ -81,7 +81,7 @@ Partial Public Class Purchase
     ''' so the user can leave without finding a bill.
     ''' </summary>
     Private Sub TxtIbno_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtIbno.Validating
-        If CmdIexit.Focused = True Or CmdImpclose.Focused = True Or FraImport.Visible = False Then
+        If ActiveControl Is CmdIexit Or ActiveControl Is CmdImpclose Or FraImport.Visible = False Then
             Exit Sub
         End If
         ImpData = RctdataFn.GET_TFRBILL(TxtIbno.Text, TxtBrFrom.Text, 2, LblBranch.Tag, RctData)

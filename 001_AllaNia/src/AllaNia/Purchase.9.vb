@@ -282,7 +282,7 @@ Partial Public Class Purchase
 
     Private Sub DgvAddLess_CellValidating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellValidatingEventArgs) Handles DgvAddLess.CellValidating
         ' Clicking Close must not trigger an account lookup on a half-typed code in the grid.
-        If BtnAddclose.Focused Then Exit Sub
+        If ActiveControl Is BtnAddclose Then Exit Sub
         On Error Resume Next
         If e.ColumnIndex = 0 Then
             ' A blank account code is accepted, so an empty row does not open the search.

@@ -114,7 +114,7 @@ Partial Public Class Purchase
     Private Sub DtpDt_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles DtpDt.Validating
         ' Date checks are skipped when focus is on the voucher number, close or exit control, so
         ' the user can still reach those controls with an invalid date.
-        If txtVouNo.Focused Or BtnHeaderClose.Focused Or btnexit.Focused Then
+        If ActiveControl Is txtVouNo Or ActiveControl Is BtnHeaderClose Or ActiveControl Is btnexit Then
             Exit Sub
         End If
         ' Both ranges must hold: the accounting year and the narrower entry window. Cancelling

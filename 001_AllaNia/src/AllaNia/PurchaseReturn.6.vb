@@ -242,7 +242,7 @@ Partial Public Class PurchaseReturn
     Private Sub TxtLno_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles TxtLno.Validating
         ' Leaving for the close button or the branch box skips the lookup, so the user can back
         ' out or change branch without a valid note number.
-        If BtnCancelClose.Focused Or Txtcancbrcod.Focused Then
+        If ActiveControl Is BtnCancelClose Or ActiveControl Is Txtcancbrcod Then
 
             Exit Sub
         End If

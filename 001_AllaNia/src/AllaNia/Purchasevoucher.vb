@@ -174,7 +174,7 @@ Public Class Purchasevoucher
     Private Sub TxtCode_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtCode.Validating
         Try
 
-            If CmdExit.Focused Or BtnHeaderClose.Focused Then
+            If ActiveControl Is CmdExit Or ActiveControl Is BtnHeaderClose Then
                 Exit Sub
             End If
             If Len(Trim(TxtCode.Text)) = 0 Then
@@ -215,7 +215,7 @@ Public Class Purchasevoucher
     ''' </summary>
     Private Sub TxtBc_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtBc.Validating
         Try
-            If CmdExit.Focused Or BtnHeaderClose.Focused Then
+            If ActiveControl Is CmdExit Or ActiveControl Is BtnHeaderClose Then
                 Exit Sub
             End If
             If Len(Trim(TxtBc.Text)) = 0 Then
@@ -583,7 +583,7 @@ Public Class Purchasevoucher
     ''' </summary>
     Private Sub Txtvou_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Txtvou.Validating
         Try
-            If CmdExit.Focused Or BtnHeaderClose.Focused Then
+            If ActiveControl Is CmdExit Or ActiveControl Is BtnHeaderClose Then
                 Exit Sub
             End If
             If Len(Trim(Txtvou.Text)) = 0 Then
@@ -627,7 +627,7 @@ Public Class Purchasevoucher
     Private Sub dtpdt_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles dtpdt.Validating
         Try
 
-            If CmdExit.Focused Or BtnHeaderClose.Focused Then
+            If ActiveControl Is CmdExit Or ActiveControl Is BtnHeaderClose Then
                 Exit Sub
             End If
             If dtpdt.Value < m_Sysc.AcStartDate Or dtpdt.Value > m_Sysc.AcEndDate Then

@@ -374,8 +374,8 @@ Partial Public Class QUOTE
     Private Sub TxtCrCode_Validating(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtCrCode.Validating
         ' Validation is skipped when focus moves to these buttons or the branch field, so the user
         ' can leave an unfinished customer code.
-        If BtnCancel.Focused = True Or btnexit.Focused = True Or BtnCopy.Focused = True Or BtnUpdate.Focused = True Then Exit Sub
-        If BtnSub.Focused = True Or txtBranch.Focused Then Exit Sub
+        If ActiveControl Is BtnCancel Or ActiveControl Is btnexit Or ActiveControl Is BtnCopy Or ActiveControl Is BtnUpdate Then Exit Sub
+        If ActiveControl Is BtnSub Or ActiveControl Is txtBranch Then Exit Sub
         CusdataFn.GetAcmas(TxtCrCode.Text, Cusdata, DbService1)
         If Cusdata.AcExists Then
             ' Only accounts of type 1 are accepted.

@@ -140,7 +140,7 @@ Partial Public Class QUOTE
 
             ' The lookup is skipped while the cancel panel is closing or hidden, so focus can
             ' leave the bill number.
-            If BtnCancelClose.Focused Or GrpCancel.Visible = False Then
+            If ActiveControl Is BtnCancelClose Or GrpCancel.Visible = False Then
                 Exit Sub
             End If
             Billdata.Billno = Trim(TxtLno.Text)
@@ -177,7 +177,7 @@ Partial Public Class QUOTE
     Private Sub TxtRc_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles TxtRc.Validating
         ' Validation is skipped when focus is moving to these buttons, so they work without a
         ' valid salesman.
-        If BtnCancel.Focused Or btnexit.Focused Or BtnCopy.Focused Or BtnUpdate.Focused Then
+        If ActiveControl Is BtnCancel Or ActiveControl Is btnexit Or ActiveControl Is BtnCopy Or ActiveControl Is BtnUpdate Then
             Exit Sub
         End If
 

@@ -75,7 +75,7 @@ Public Class RTCont
 
     ''' <summary>The code must be a customer (SD); its contract rates, if any, are loaded.</summary>
     Private Sub TxtCode_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtCode.Validating
-        If BtnClose.Focused Then Exit Sub
+        If ActiveControl Is BtnClose Then Exit Sub
         If Len(Trim(TxtCode.Text)) = 0 Then e.Cancel = True : Exit Sub
         Acdatafn.GetAcmas(Trim(TxtCode.Text), Acdata, DbService1)
         If Not Acdata.AcExists OrElse Acdata.AcUntyp <> "SD" Then

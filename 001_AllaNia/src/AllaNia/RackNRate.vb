@@ -380,7 +380,7 @@ Public Class RackNRate
     Private Sub txtcode_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtCode.Validating
         ' Lets focus move to Close with an empty or unknown code; the checks below cancel
         ' validation and would otherwise hold focus here.
-        If BtnExit.Focused Then
+        If ActiveControl Is BtnExit Then
             Exit Sub
         End If
         If Len(Trim(TxtCode.Text)) = 0 Then
@@ -809,7 +809,7 @@ Public Class RackNRate
     Private Sub Txtbarcode_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Txtbarcode.Validating
         ' Skipped when the close button has focus or the box is empty, so the form can close and a
         ' blank barcode needs no lookup.
-        If Button5.Focused Then
+        If ActiveControl Is Button5 Then
             Exit Sub
         ElseIf Trim(Txtbarcode.Text) = "" Then
             Exit Sub

@@ -6,7 +6,7 @@ Partial Public Class ReceiptVoucher
         Try
             ' Validation is skipped while Exit has focus, so a blank or bad number does not trap
             ' the user on the form.
-            If CmdExit.Focused Then GoTo Exit_Sub
+            If ActiveControl Is CmdExit Then GoTo Exit_Sub
             If Len(Trim(Txtvou.Text)) = 0 Then
                 e.Cancel = True
                 GoTo Exit_Sub
@@ -50,7 +50,7 @@ Exit_Sub:
 
     Private Sub dtpdt_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles dtpdt.Validating
         Try
-            If CmdExit.Focused Or BtnHeaderClose.Focused Then GoTo Exit_sub
+            If ActiveControl Is CmdExit Or ActiveControl Is BtnHeaderClose Then GoTo Exit_sub
             ' The date must fall inside the financial year and also inside the entry window below.
             ' Failing either keeps focus on the picker.
             If dtpdt.Value < m_Sysc.AcStartDate Or dtpdt.Value > m_Sysc.AcEndDate Then

@@ -390,7 +390,7 @@ Partial Public Class RentIssue
     Private Sub TxtRc_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtLoc.Validating
         ' Validation is skipped while either close button has focus, so the form can be closed
         ' with an invalid location.
-        If btnexit.Focused = True Or BtnHeaderClose.Focused = True Then Return
+        If ActiveControl Is btnexit Or ActiveControl Is BtnHeaderClose Then Return
         Locdatafn.GetLOCATION(TxtLoc.Text, Locdata)
         If Locdata.Locexist = False Then
             ' An unknown location keeps focus in the box. If something was typed, the search opens

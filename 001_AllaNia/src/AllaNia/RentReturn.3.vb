@@ -347,7 +347,7 @@ Partial Public Class RentReturn
     Private Sub TxtRc_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtLoc.Validating
         ' Validation is skipped while the exit buttons have focus, so the form can be left with a
         ' bad location.
-        If btnexit.Focused Or BtnHeaderClose.Focused Then Exit Sub
+        If ActiveControl Is btnexit Or ActiveControl Is BtnHeaderClose Then Exit Sub
 
         Locdatafn.GetLOCATION(Me.TxtLoc.Text, Locdata)
         If Not Locdata.Locexist Then
@@ -539,7 +539,7 @@ Partial Public Class RentReturn
 
         ' Validation is skipped while these buttons have focus, so they stay clickable with an
         ' empty or unknown order number.
-        If btnexit.Focused Or BtnHeaderClose.Focused Or BtnPending.Focused Or BtnCopy.Focused Then Exit Sub
+        If ActiveControl Is btnexit Or ActiveControl Is BtnHeaderClose Or ActiveControl Is BtnPending Or ActiveControl Is BtnCopy Then Exit Sub
 
         If Len(Trim(txtorderno.Text)) Then
 

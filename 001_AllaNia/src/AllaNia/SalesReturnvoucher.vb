@@ -159,7 +159,7 @@ Public Class SalesReturnvoucher
         Try
             ' Validation is skipped while a close button has focus, so the form can be closed with
             ' an invalid value.
-            If CmdExit.Focused = True Or BtnHeaderClose.Focused = True Then Exit Sub
+            If ActiveControl Is CmdExit Or ActiveControl Is BtnHeaderClose Then Exit Sub
             If Len(Trim(TxtBc.Text)) = 0 Then e.Cancel = True : Exit Sub
             BrdataFn.GetBrmas(Trim(TxtBc.Text), Brdata, DbService1)
             If Brdata.BrExists = False Then e.Cancel = True : Exit Sub
@@ -766,7 +766,7 @@ flgFound:
     '''''''''''''''''''''''''''''for getting an existing voucher by voucher no '''''''''''''''''''''''''''''
     Private Sub Txtvou_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Txtvou.Validating
         Try
-            If CmdExit.Focused = True Or BtnHeaderClose.Focused = True Then Exit Sub
+            If ActiveControl Is CmdExit Or ActiveControl Is BtnHeaderClose Then Exit Sub
             If Len(Trim(Txtvou.Text)) = 0 Then e.Cancel = True : Exit Sub
             ' Numbers above the next free number are refused, and 0 is treated as 1.
             If Val(Txtvou.Text) > LastVou Then e.Cancel = True : Exit Sub
@@ -798,7 +798,7 @@ flgFound:
     ''''''''''''''''''''''''''''''''date validating''''''''''''''''''''''''''''''''
     Private Sub dtpdt_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles dtpdt.Validating
         Try
-            If CmdExit.Focused = True Or BtnHeaderClose.Focused = True Then Exit Sub
+            If ActiveControl Is CmdExit Or ActiveControl Is BtnHeaderClose Then Exit Sub
             ' The limits are checked in turn: financial year, then entry window, then back days. A
             ' cancel keeps focus in the picker.
             If dtpdt.Value < m_Sysc.AcStartDate Or dtpdt.Value > m_Sysc.AcEndDate Then e.Cancel = True : Exit Sub

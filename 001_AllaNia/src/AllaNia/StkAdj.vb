@@ -803,7 +803,7 @@ Public Class StkAdj
     Private Sub TxtPc_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtPc.Validating
         ' Leaving for the buttons or the grid is allowed with an empty code. Otherwise focus stays
         ' here until a known product is entered, and an unknown code opens the search.
-        If cmdExit.Focused = True Or cmdSave.Focused = True Or CmdUpdate.Focused = True Or DgvVehicle.Focused = True Then Exit Sub
+        If ActiveControl Is cmdExit Or ActiveControl Is cmdSave Or ActiveControl Is CmdUpdate Or ActiveControl Is DgvVehicle Then Exit Sub
         If Len(Trim(TxtPc.Text)) = 0 Then
             e.Cancel = True
             Exit Sub

@@ -65,7 +65,7 @@ Public Class StockEntry
     End Sub
 
     Private Sub txtBranch_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtBranch.Validating
-        If BtnClose.Focused = True Then Exit Sub
+        If ActiveControl Is BtnClose Then Exit Sub
         BrdataFn.GetBrmas(Trim(txtBranch.Text), Brdata, Srv)
         If Brdata.BrExists = False Then
             MsgBox("Invalid Branch")
@@ -76,7 +76,7 @@ Public Class StockEntry
     End Sub
 
     Private Sub txtVouNo_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtVouNo.Validating
-        If BtnClose.Focused = True Then Exit Sub
+        If ActiveControl Is BtnClose Then Exit Sub
         If Val(txtVouNo.Text) = 0 Then
             e.Cancel = True
             Exit Sub

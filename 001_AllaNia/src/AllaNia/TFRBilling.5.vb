@@ -455,7 +455,7 @@ code:
 
     Private Sub TxtPc_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
 
-        If BtnCost.Focused Then
+        If ActiveControl Is BtnCost Then
 
         Else
             Dim Dt As New DataTable

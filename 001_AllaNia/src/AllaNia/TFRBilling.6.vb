@@ -324,7 +324,7 @@ Partial Public Class TFRBilling
     Private Sub TxtCrCode_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles TxtCrCode.Validating
         ' Moving to these buttons skips the check, so the screen can be left without a valid
         ' customer.
-        If BtnCancel.Focused = True Or btnexit.Focused = True Or BtnCopy.Focused = True Or BtnUpdate.Focused = True Then Exit Sub
+        If ActiveControl Is BtnCancel Or ActiveControl Is btnexit Or ActiveControl Is BtnCopy Or ActiveControl Is BtnUpdate Then Exit Sub
         If ActiveControl?.Name = "BtnPayexit" Then Exit Sub
         CusdataFn.GetAcmas(TxtCrCode.Text, Cusdata, DbService1)
         If Cusdata.AcExists = True Then

@@ -466,7 +466,7 @@ LOOP_LEVEL1:
     End Sub
 
     Private Sub TxtCno_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
-        If CmbCtyp.Focused Then Exit Sub
+        If ActiveControl Is CmbCtyp Then Exit Sub
         ' Same exit rule as the cancel panel. Focus is held until the bill exists.
         If Me.ActiveControl?.Name = "BtnCopyExit" Or GrpCopy.Visible = False Then Exit Sub
         Billdata.Billno = Trim(TxtCno.Text)

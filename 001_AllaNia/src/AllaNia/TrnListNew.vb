@@ -70,7 +70,7 @@ Public Class TrnListNew
     End Sub
 
     Private Sub txtBc_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles txtBc.Validating
-        If BtnClose.Focused = True Then Exit Sub
+        If ActiveControl Is BtnClose Then Exit Sub
         ' A blank branch takes every branch.
         LblBc.Text = ""
         If Len(Trim(txtBc.Text)) = 0 Then Exit Sub

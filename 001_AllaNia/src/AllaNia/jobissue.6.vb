@@ -163,7 +163,7 @@ Partial Public Class JOBISSUE
 
         ' Skips validation while the exit button has focus, so the form can be left with an
         ' invalid entry.
-        If btnexit.Focused = True Then Exit Sub
+        If ActiveControl Is btnexit Then Exit Sub
         If Len(Trim(TxtSod.Text)) = 0 Then
             TxtCashPaid.Focus()
             Exit Sub
@@ -259,7 +259,7 @@ Partial Public Class JOBISSUE
     End Sub
 
     Private Sub TxtCno_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles TxtCno.Validating
-        If CmbCtyp.Focused = True Then Exit Sub
+        If ActiveControl Is CmbCtyp Then Exit Sub
         ' Skips the lookup when leaving by the copy exit button or when the copy group is hidden.
         ' Otherwise focus stays until an existing bill is found.
         If Me.ActiveControl?.Name = "BtnCopyExit" Or GrpCopy.Visible = False Then Exit Sub
@@ -416,7 +416,7 @@ Partial Public Class JOBISSUE
     End Sub
 
     Private Sub TxtRc_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles TxtRc.Validating
-        If btnexit.Focused = True Then Exit Sub
+        If ActiveControl Is btnexit Then Exit Sub
         Repdatafn.GetRepMas(TxtRc.Text, RepData)
         If RepData.CRM_EXIST = False Then
             e.Cancel = True
