@@ -299,7 +299,13 @@ Namespace DevExpress.XtraGrid
             If Not e.Handled Then MyBase.OnKeyPress(e)
         End Sub
 
-        ''' <summary>Enter, Tab and Escape are taken by the DataGridView before KeyDown: the view sees them first.
+        ''' <summary>Escape outside an edit is the grid's own key: it reaches KeyDown as any key, the form's
+        ''' KeyPreview first, then the view.</summary>
+        Protected Overrides Function IsInputKey(keyData As Keys) As Boolean
+            Return keyData = Keys.Escape AndAlso Not IsCurrentCellInEditMode OrElse MyBase.IsInputKey(keyData)
+        End Function
+
+        ''' <summary>Enter and Tab are taken by the DataGridView before KeyDown: the view sees them first.
         ''' Enter opens the cell's editor, or posts the edited value, and stays in the cell.</summary>
         Protected Overrides Function ProcessDialogKey(keyData As Keys) As Boolean
             Dim key = keyData And Keys.KeyCode
@@ -307,7 +313,7 @@ Namespace DevExpress.XtraGrid
                 EnterKey(keyData)
                 Return True
             End If
-            If Not IsCurrentCellInEditMode AndAlso (key = Keys.Tab OrElse key = Keys.Escape) Then
+            If Not IsCurrentCellInEditMode AndAlso key = Keys.Tab Then
                 Dim e As New KeyEventArgs(keyData)
                 m_Owner.GridKeyDown(e)
                 If e.Handled OrElse e.SuppressKeyPress Then Return True

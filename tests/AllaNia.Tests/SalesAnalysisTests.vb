@@ -125,10 +125,11 @@ Public Class SalesAnalysisTests
         Ui.Run(Sub()
                    Dim m = Admin()
                    Dim f = OpenFrom(Of MthSalesNew)(m.ToolStripMthsale)
+                   f.TxtRc.Select()
                    f.TxtRc.Text = "NOREP9"
-                   Assert.True(Validate(f, "TxtRc_Validating"))
+                   Assert.True(Leave(f.TxtRc))
                    f.TxtRc.Text = ""
-                   Assert.False(Validate(f, "TxtRc_Validating"))
+                   Assert.False(Leave(f.TxtRc))
                    f.Close()
                End Sub)
     End Sub
@@ -164,7 +165,9 @@ Public Class SalesAnalysisTests
                    Assert.Equal("SA2C|SA2 CUSTOMER|3|30|18|12", RowWith(f, "SA2C|"))
                    Dim dt = CType(GridSource(f), DataTable)
                    f.GridView1.FocusedRowHandle = dt.Rows.IndexOf(dt.Select("Code = 'SA2C'")(0))
-                   Handler(f, "GridView1_KeyDown", f.GridView1, New KeyEventArgs(Keys.Enter))
+                   Dim v = f.GridControl1.Controls.OfType(Of DataGridView)().First()
+                   v.Focus()
+                   Key(v, Keys.Enter)
                    Assert.Equal("SA2 PEN|3|30|18|12", RowWith(f, "SA2 PEN|"))
                    f.Close()
                End Sub)

@@ -58,13 +58,13 @@ Public Class SalesRegisterTests
         Dim no = Trim(CStr(Bill(m, 0, "C001", 2)("sh_no")))
         Dim last = CLng(Q("select coalesce(max(sh_id), 0) from srethead").Rows(0)(0))
         Dim c = OpenFrom(Of CreditNote)(m.SalesReturnToolStripMenuItem)
+        c.TxtCrCode.Select()
         c.TxtCrCode.Text = "C001"
-        Validate(c, "TxtCrCode_Validating")
+        Leave(c.TxtCrCode)
         c.txtorderno.Text = no
         c.BtnSrt.PerformClick()
-        c.KtFlex1.TextMatrix(1, 3) = "1"
+        Cell(c.KtFlex1, 1, 3, "1")
         c.TxtRc.Text = "R01"
-        Call_(c, "Calc_Total")
         Ui.CloseModalForms = True
         Try
             c.BtnPrint.PerformClick()
@@ -101,6 +101,13 @@ Public Class SalesRegisterTests
         ok.PerformClick()
     End Sub
 
+    ''' <summary>Presses key k in the grid of a report's GridControl, the grid focused as a user has it.</summary>
+    Private Shared Sub Press(g As Control, k As Keys)
+        Dim v = g.Controls.OfType(Of DataGridView)().First()
+        v.Focus()
+        Key(v, k)
+    End Sub
+
     <Fact>
     Public Sub Billwise_sales_shows_the_lines_of_a_bill()
         Ui.Run(Sub()
@@ -123,7 +130,7 @@ Public Class SalesRegisterTests
                    Dim h = Enumerable.Range(0, f.GridView1.DataRowCount).First(Function(i) CLng(f.GridView1.GetRowCellValue(i, "Id")) = CLng(r("sh_id")))
                    Assert.Equal(40.0, CDbl(f.GridView1.GetRowCellValue(h, "Net")))
                    f.GridView1.FocusedRowHandle = h
-                   Call_(f, "GridView1_KeyDown", f.GridView1, New KeyEventArgs(Keys.Enter))
+                   Press(f.GridControl1, Keys.Enter)
                    Assert.Equal("RG PEN", Shown(f).Single().Split("|"c)(1))
                    f.Close()
                End Sub)
@@ -151,7 +158,7 @@ Public Class SalesRegisterTests
                    Dim h = Enumerable.Range(0, f.GridView1.DataRowCount).First(Function(i) CLng(f.GridView1.GetRowCellValue(i, "Id")) = CLng(r("sh_id")))
                    Assert.Equal(Trim(CStr(r("sh_no"))), Trim(CStr(f.GridView1.GetRowCellValue(h, "BillNo"))))
                    f.GridView1.FocusedRowHandle = h
-                   Call_(f, "GridView1_KeyDown", f.GridView1, New KeyEventArgs(Keys.Enter))
+                   Press(f.GridControl1, Keys.Enter)
                    Assert.Equal(5.0, CDbl(CType(GridSource(f), DataTable).Rows.Cast(Of DataRow)().Single()("Qty")))
                    f.Close()
                End Sub)
@@ -175,8 +182,9 @@ Public Class SalesRegisterTests
                    Dim m = Admin()
                    Dim no = Trim(CStr(Bill(m, 0, "C001", 2)("sh_no")))
                    Dim c = OpenFrom(Of Billcancel)(m.BillCancelToolStripMenuItem)
+                   c.TxtBillno.Select()
                    c.TxtBillno.Text = no
-                   Assert.False(Validate(c, "TxtBillno_Validating"))
+                   Assert.False(Leave(c.TxtBillno))
                    Ui.AnswerYes = True
                    Try
                        c.BtnCancelOk.PerformClick()
@@ -202,7 +210,7 @@ Public Class SalesRegisterTests
                    Dim h = Enumerable.Range(0, f.GridView1.DataRowCount).First(Function(i) CLng(f.GridView1.GetRowCellValue(i, "Id")) = CLng(r("sh_id")))
                    Assert.Equal(Trim(CStr(r("sh_no"))), Trim(CStr(f.GridView1.GetRowCellValue(h, "BillNo"))))
                    f.GridView1.FocusedRowHandle = h
-                   Call_(f, "GridView1_KeyDown", f.GridView1, New KeyEventArgs(Keys.Enter))
+                   Press(f.GridControl1, Keys.Enter)
                    Assert.Equal("RGP1|RG PEN|1", String.Join("|", Shown(f).Single().Split("|"c).Take(3)))
                    f.Close()
                End Sub)
@@ -231,9 +239,11 @@ Public Class SalesRegisterTests
                    Dim h = Enumerable.Range(0, f.GridView1.DataRowCount).First(Function(i) CLng(f.GridView1.GetRowCellValue(i, "Id")) = id)
                    Assert.Equal(20.0, CDbl(f.GridView1.GetRowCellValue(h, "Net")))
                    f.GridView1.FocusedRowHandle = h
-                   Call_(f, "GridView1_KeyDown", f.GridView1, New KeyEventArgs(Keys.Enter))
+                   Press(f.GridControl1, Keys.Enter)
                    Assert.Equal("RG PEN", Shown(f).Single().Split("|"c)(1))
-                   Call_(f, "LedView_KeyDown", f.LedView, New KeyEventArgs(Keys.Escape))
+                   Dim asked = Ui.Messages.Count
+                   Press(f.GridControl1, Keys.Escape)
+                   Assert.Equal(asked, Ui.Messages.Count) ' back to the list, without asking to exit
                    f.TxtCode.Text = "RGNONE"
                    f.BtnOk.PerformClick()
                    Assert.Empty(Shown(f))
@@ -279,10 +289,11 @@ Public Class SalesRegisterTests
         Ui.Run(Sub()
                    Dim m = Admin()
                    Dim f = OpenFrom(Of DcRegister)(m.DCRegisterToolStripMenuItem)
+                   f.txtBc.Select()
                    f.txtBc.Text = "RGX"
-                   Assert.True(Validate(f, "txtBc_Validating"))
+                   Assert.True(Leave(f.txtBc))
                    f.txtBc.Text = "HO"
-                   Assert.False(Validate(f, "txtBc_Validating"))
+                   Assert.False(Leave(f.txtBc))
                    f.Close()
                End Sub)
     End Sub

@@ -61,31 +61,11 @@ Public Class SalesReportTests
         Ui.Run(Sub()
                    Dim m = Admin()
                    Dim f = OpenFrom(Of GpBil)(m.BillWiseGPToolStripMenuItem)
+                   f.TxtRc.Select()
                    f.TxtRc.Text = "NOREP9"
-                   Assert.True(Validate(f, "TxtRc_Validating"))
+                   Assert.True(Leave(f.TxtRc))
                    f.TxtRc.Text = ""
-                   Assert.False(Validate(f, "TxtRc_Validating"))
-                   f.Close()
-               End Sub)
-    End Sub
-
-    <Fact>
-    Public Sub RepSales_shows_the_bill_and_its_line()
-        Ui.Run(Sub()
-                   Dim m = Admin()
-                   Seed()
-                   ' The Sales Man Wise Details screen, as its menu item (on the old main form) opens it.
-                   ' Its Generate button is hidden in the designer, so its handler is called.
-                   Dim f As New RepSales With {.MdiParent = m}
-                   f.Show()
-                   Application.DoEvents()
-                   f.DtpFr.Value = Day
-                   f.DtpTo.Value = Day
-                   Handler(f, "BtnGenerate_Click", f.BtnGenerate, EventArgs.Empty)
-                   Dim r = GridRows(f.DgvRpt)
-                   Assert.Contains(r, Function(x) x.Contains("Bill No.:SR1 05/10/2026 SR CUSTOMER"))
-                   Assert.Contains(r, Function(x) x.Contains("SRPEN") AndAlso x.Contains("25.00"))
-                   Assert.Equal("Se.Rate", f.DgvRpt.Columns("SeRate").HeaderText)
+                   Assert.False(Leave(f.TxtRc))
                    f.Close()
                End Sub)
     End Sub

@@ -24,8 +24,10 @@ Public Class ServiceTests
                                              If s Is Nothing OrElse Not s.Visible Then Return
                                              pick.Stop()
                                              rows = s.DgvSearch.RowCount
-                                             ' Enter on the grid picks the focused row.
-                                             GetType(Search_FrmNew).GetMethod("DgvSearch_KeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(s, New Object() {s.DgvSearch, New KeyEventArgs(Keys.Enter)})
+                                             ' Enter in the list picks the focused row.
+                                             Dim v = s.GridControl1.Controls.OfType(Of DataGridView)().First()
+                                             v.Focus()
+                                             Key(v, Keys.Enter)
                                          End Sub
                    pick.Start()
                    m_SrchBranch(box)
