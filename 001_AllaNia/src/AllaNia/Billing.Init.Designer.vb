@@ -312,7 +312,7 @@ Partial Class Billing
         Me.DtlPanel.Controls.Add(Me.txtBranch)
         Me.DtlPanel.Location = New System.Drawing.Point(0, 1)
         Me.DtlPanel.Name = "DtlPanel"
-        Me.DtlPanel.Size = New System.Drawing.Size(1320, 120)
+        Me.DtlPanel.Size = New System.Drawing.Size(1320, 160)
         Me.DtlPanel.TabIndex = 0
         '
         'CmbRtyp
@@ -322,7 +322,7 @@ Partial Class Billing
         Me.CmbRtyp.ForeColor = System.Drawing.Color.MidnightBlue
         Me.CmbRtyp.FormattingEnabled = True
         Me.CmbRtyp.Items.AddRange(New Object() {"Retail", "Wholesale", "Contract"})
-        Me.CmbRtyp.Location = New System.Drawing.Point(226, 17)
+        Me.CmbRtyp.Location = New System.Drawing.Point(473, 61)
         Me.CmbRtyp.Name = "CmbRtyp"
         Me.CmbRtyp.Size = New System.Drawing.Size(162, 27)
         Me.CmbRtyp.TabIndex = 2
@@ -335,7 +335,7 @@ Partial Class Billing
         Me.DtpOrdt.DropDownAlign = System.Windows.Forms.LeftRightAlignment.Right
         Me.DtpOrdt.Font = New System.Drawing.Font("Segoe UI Semibold", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.DtpOrdt.Format = System.Windows.Forms.DateTimePickerFormat.Custom
-        Me.DtpOrdt.Location = New System.Drawing.Point(855, 38)
+        Me.DtpOrdt.Location = New System.Drawing.Point(865, 37)
         Me.DtpOrdt.Name = "DtpOrdt"
         Me.DtpOrdt.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.DtpOrdt.Size = New System.Drawing.Size(121, 23)
@@ -349,10 +349,10 @@ Partial Class Billing
         Me.TxtShip1.Font = New System.Drawing.Font("Calibri", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.TxtShip1.ForeColor = System.Drawing.Color.RoyalBlue
         Me.TxtShip1.HideSelection = False
-        Me.TxtShip1.Location = New System.Drawing.Point(398, 53)
+        Me.TxtShip1.Location = New System.Drawing.Point(473, 92)
         Me.TxtShip1.MaxLength = 50
         Me.TxtShip1.Name = "TxtShip1"
-        Me.TxtShip1.Size = New System.Drawing.Size(455, 23)
+        Me.TxtShip1.Size = New System.Drawing.Size(300, 23)
         Me.TxtShip1.TabIndex = 4
         Me.Controls.Add(Me.TxtShip1)
         '
@@ -360,9 +360,9 @@ Partial Class Billing
         '
         Me.TxtRc.Font = New System.Drawing.Font("Segoe UI Semibold", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.TxtRc.ForeColor = System.Drawing.Color.Black
-        Me.TxtRc.Location = New System.Drawing.Point(128, 41)
+        Me.TxtRc.Location = New System.Drawing.Point(100, 66)
         Me.TxtRc.Name = "TxtRc"
-        Me.TxtRc.Size = New System.Drawing.Size(96, 23)
+        Me.TxtRc.Size = New System.Drawing.Size(120, 23)
         Me.TxtRc.TabIndex = 4
         '
         'Label13
@@ -370,7 +370,7 @@ Partial Class Billing
         Me.Label13.AutoSize = True
         Me.Label13.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label13.ForeColor = System.Drawing.Color.Black
-        Me.Label13.Location = New System.Drawing.Point(36, 44)
+        Me.Label13.Location = New System.Drawing.Point(12, 69)
         Me.Label13.Name = "Label13"
         Me.Label13.Size = New System.Drawing.Size(76, 17)
         Me.Label13.TabIndex = 31
@@ -382,7 +382,7 @@ Partial Class Billing
         Me.Label9.BackColor = System.Drawing.Color.Transparent
         Me.Label9.Font = New System.Drawing.Font("Calibri", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label9.ForeColor = System.Drawing.Color.DimGray
-        Me.Label9.Location = New System.Drawing.Point(327, 19)
+        Me.Label9.Location = New System.Drawing.Point(278, 181)
         Me.Label9.Name = "Label9"
         Me.Label9.Size = New System.Drawing.Size(52, 19)
         Me.Label9.TabIndex = 128
@@ -396,7 +396,7 @@ Partial Class Billing
         Me.Label8.AutoSize = True
         Me.Label8.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label8.ForeColor = System.Drawing.Color.Black
-        Me.Label8.Location = New System.Drawing.Point(776, 40)
+        Me.Label8.Location = New System.Drawing.Point(1130, 40)
         Me.Label8.Name = "Label8"
         Me.Label8.Size = New System.Drawing.Size(36, 17)
         Me.Label8.TabIndex = 32
@@ -435,7 +435,7 @@ Partial Class Billing
         Me.LblBranchCap.AutoSize = True
         Me.LblBranchCap.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LblBranchCap.ForeColor = System.Drawing.Color.Black
-        Me.LblBranchCap.Location = New System.Drawing.Point(36, 15)
+        Me.LblBranchCap.Location = New System.Drawing.Point(12, 11)
         Me.LblBranchCap.Name = "LblBranchCap"
         Me.LblBranchCap.Size = New System.Drawing.Size(42, 17)
         Me.LblBranchCap.TabIndex = 32
@@ -447,7 +447,7 @@ Partial Class Billing
         Me.Label2.AutoSize = True
         Me.Label2.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label2.ForeColor = System.Drawing.Color.Black
-        Me.Label2.Location = New System.Drawing.Point(36, 69)
+        Me.Label2.Location = New System.Drawing.Point(775, 40)
         Me.Label2.Name = "Label2"
         Me.Label2.Size = New System.Drawing.Size(83, 17)
         Me.Label2.TabIndex = 181
@@ -458,10 +458,10 @@ Partial Class Billing
         Me.LblBranch.BackColor = System.Drawing.Color.WhiteSmoke
         Me.LblBranch.Font = New System.Drawing.Font("Segoe UI Semibold", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LblBranch.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
-        Me.LblBranch.Location = New System.Drawing.Point(227, 12)
+        Me.LblBranch.Location = New System.Drawing.Point(226, 8)
         Me.LblBranch.Name = "LblBranch"
         Me.LblBranch.ReadOnly = True
-        Me.LblBranch.Size = New System.Drawing.Size(261, 23)
+        Me.LblBranch.Size = New System.Drawing.Size(224, 23)
         Me.LblBranch.TabIndex = 1
         Me.LblBranch.TabStop = False
         '
@@ -472,16 +472,16 @@ Partial Class Billing
         Me.TxtShip3.Font = New System.Drawing.Font("Calibri", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.TxtShip3.ForeColor = System.Drawing.Color.RoyalBlue
         Me.TxtShip3.HideSelection = False
-        Me.TxtShip3.Location = New System.Drawing.Point(398, 101)
+        Me.TxtShip3.Location = New System.Drawing.Point(473, 150)
         Me.TxtShip3.MaxLength = 50
         Me.TxtShip3.Name = "TxtShip3"
-        Me.TxtShip3.Size = New System.Drawing.Size(455, 23)
+        Me.TxtShip3.Size = New System.Drawing.Size(300, 23)
         Me.TxtShip3.TabIndex = 6
         Me.Controls.Add(Me.TxtShip3)
         '
         'txtorderno
         '
-        Me.txtorderno.Location = New System.Drawing.Point(8, 8)
+        Me.txtorderno.Location = New System.Drawing.Point(1003, 92)
         Me.txtorderno.Name = "txtorderno"
         Me.txtorderno.Size = New System.Drawing.Size(120, 22)
         Me.Controls.Add(Me.txtorderno)
@@ -491,10 +491,10 @@ Partial Class Billing
         Me.LblRc.BackColor = System.Drawing.Color.WhiteSmoke
         Me.LblRc.Font = New System.Drawing.Font("Segoe UI Semibold", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LblRc.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
-        Me.LblRc.Location = New System.Drawing.Point(227, 41)
+        Me.LblRc.Location = New System.Drawing.Point(226, 66)
         Me.LblRc.Name = "LblRc"
         Me.LblRc.ReadOnly = True
-        Me.LblRc.Size = New System.Drawing.Size(261, 23)
+        Me.LblRc.Size = New System.Drawing.Size(224, 23)
         Me.LblRc.TabIndex = 5
         Me.LblRc.TabStop = False
         '
@@ -503,10 +503,10 @@ Partial Class Billing
         Me.LblCrcode.BackColor = System.Drawing.Color.WhiteSmoke
         Me.LblCrcode.Font = New System.Drawing.Font("Segoe UI Semibold", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LblCrcode.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
-        Me.LblCrcode.Location = New System.Drawing.Point(227, 41)
+        Me.LblCrcode.Location = New System.Drawing.Point(226, 37)
         Me.LblCrcode.Name = "LblCrcode"
         Me.LblCrcode.ReadOnly = True
-        Me.LblCrcode.Size = New System.Drawing.Size(256, 23)
+        Me.LblCrcode.Size = New System.Drawing.Size(224, 23)
         Me.LblCrcode.TabIndex = 3
         Me.LblCrcode.TabStop = False
         '
@@ -514,10 +514,10 @@ Partial Class Billing
         '
         Me.txtBranch.Font = New System.Drawing.Font("Segoe UI Semibold", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtBranch.ForeColor = System.Drawing.Color.Black
-        Me.txtBranch.Location = New System.Drawing.Point(128, 12)
+        Me.txtBranch.Location = New System.Drawing.Point(100, 8)
         Me.txtBranch.MaxLength = 3
         Me.txtBranch.Name = "txtBranch"
-        Me.txtBranch.Size = New System.Drawing.Size(96, 23)
+        Me.txtBranch.Size = New System.Drawing.Size(120, 23)
         Me.txtBranch.TabIndex = 0
         Me.txtBranch.Visible = False
         '
@@ -525,14 +525,14 @@ Partial Class Billing
         '
         Me.TxtCrCode.Font = New System.Drawing.Font("Segoe UI Semibold", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.TxtCrCode.ForeColor = System.Drawing.Color.Black
-        Me.TxtCrCode.Location = New System.Drawing.Point(92, 42)
+        Me.TxtCrCode.Location = New System.Drawing.Point(100, 37)
         Me.TxtCrCode.Name = "TxtCrCode"
-        Me.TxtCrCode.Size = New System.Drawing.Size(124, 23)
+        Me.TxtCrCode.Size = New System.Drawing.Size(120, 23)
         Me.TxtCrCode.TabIndex = 2
         '
         'LblBillno
         '
-        Me.LblBillno.Location = New System.Drawing.Point(138, 8)
+        Me.LblBillno.Location = New System.Drawing.Point(1003, 63)
         Me.LblBillno.Name = "LblBillno"
         Me.LblBillno.Size = New System.Drawing.Size(120, 22)
         Me.Controls.Add(Me.LblBillno)
@@ -554,7 +554,7 @@ Partial Class Billing
         '
         Me.CmbCopyFormat.Font = New System.Drawing.Font("Segoe UI Semibold", 9.0!, System.Drawing.FontStyle.Bold)
         Me.CmbCopyFormat.FormattingEnabled = True
-        Me.CmbCopyFormat.Location = New System.Drawing.Point(590, 14)
+        Me.CmbCopyFormat.Location = New System.Drawing.Point(865, 8)
         Me.CmbCopyFormat.Name = "CmbCopyFormat"
         Me.CmbCopyFormat.Size = New System.Drawing.Size(121, 23)
         Me.CmbCopyFormat.TabIndex = 16
@@ -567,10 +567,10 @@ Partial Class Billing
         Me.TxtShip2.Font = New System.Drawing.Font("Calibri", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.TxtShip2.ForeColor = System.Drawing.Color.RoyalBlue
         Me.TxtShip2.HideSelection = False
-        Me.TxtShip2.Location = New System.Drawing.Point(398, 79)
+        Me.TxtShip2.Location = New System.Drawing.Point(473, 121)
         Me.TxtShip2.MaxLength = 50
         Me.TxtShip2.Name = "TxtShip2"
-        Me.TxtShip2.Size = New System.Drawing.Size(455, 23)
+        Me.TxtShip2.Size = New System.Drawing.Size(300, 23)
         Me.TxtShip2.TabIndex = 5
         Me.Controls.Add(Me.TxtShip2)
         '
@@ -579,7 +579,7 @@ Partial Class Billing
         Me.Label11.AutoSize = True
         Me.Label11.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label11.ForeColor = System.Drawing.Color.Black
-        Me.Label11.Location = New System.Drawing.Point(509, 14)
+        Me.Label11.Location = New System.Drawing.Point(775, 11)
         Me.Label11.Name = "Label11"
         Me.Label11.Size = New System.Drawing.Size(52, 17)
         Me.Label11.TabIndex = 32
@@ -587,7 +587,7 @@ Partial Class Billing
         '
         'TxtDisper
         '
-        Me.TxtDisper.Location = New System.Drawing.Point(268, 8)
+        Me.TxtDisper.Location = New System.Drawing.Point(1003, 121)
         Me.TxtDisper.Name = "TxtDisper"
         Me.TxtDisper.Size = New System.Drawing.Size(120, 22)
         Me.Controls.Add(Me.TxtDisper)
@@ -597,7 +597,7 @@ Partial Class Billing
         Me.Label3.AutoSize = True
         Me.Label3.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label3.ForeColor = System.Drawing.Color.Black
-        Me.Label3.Location = New System.Drawing.Point(528, 47)
+        Me.Label3.Location = New System.Drawing.Point(1130, 69)
         Me.Label3.Name = "Label3"
         Me.Label3.Size = New System.Drawing.Size(30, 17)
         Me.Label3.TabIndex = 179
@@ -648,7 +648,7 @@ Partial Class Billing
         '
         Me.CmbBtyp.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.CmbBtyp.Items.AddRange(New Object() {"Sales", "Branch Transfer", "DC"})
-        Me.CmbBtyp.Location = New System.Drawing.Point(398, 8)
+        Me.CmbBtyp.Location = New System.Drawing.Point(230, 27)
         Me.CmbBtyp.Name = "CmbBtyp"
         Me.CmbBtyp.Size = New System.Drawing.Size(120, 22)
         '
@@ -762,7 +762,7 @@ Partial Class Billing
         Me.TxtMob.Font = New System.Drawing.Font("Calibri", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.TxtMob.ForeColor = System.Drawing.Color.RoyalBlue
         Me.TxtMob.HideSelection = False
-        Me.TxtMob.Location = New System.Drawing.Point(59, 22)
+        Me.TxtMob.Location = New System.Drawing.Point(108, 177)
         Me.TxtMob.MaxLength = 20
         Me.TxtMob.Name = "TxtMob"
         Me.TxtMob.Size = New System.Drawing.Size(164, 27)
@@ -775,7 +775,7 @@ Partial Class Billing
         Me.Label33.AutoSize = True
         Me.Label33.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label33.ForeColor = System.Drawing.Color.Black
-        Me.Label33.Location = New System.Drawing.Point(15, 41)
+        Me.Label33.Location = New System.Drawing.Point(775, 69)
         Me.Label33.Name = "Label33"
         Me.Label33.Size = New System.Drawing.Size(51, 17)
         Me.Label33.TabIndex = 175
@@ -784,7 +784,7 @@ Partial Class Billing
         '
         'TxtIdisamt
         '
-        Me.TxtIdisamt.Location = New System.Drawing.Point(658, 8)
+        Me.TxtIdisamt.Location = New System.Drawing.Point(1003, 150)
         Me.TxtIdisamt.Name = "TxtIdisamt"
         Me.TxtIdisamt.Size = New System.Drawing.Size(120, 22)
         Me.Controls.Add(Me.TxtIdisamt)
@@ -793,10 +793,10 @@ Partial Class Billing
         '
         Me.TxtRemark.Font = New System.Drawing.Font("Segoe UI Semibold", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.TxtRemark.ForeColor = System.Drawing.Color.Black
-        Me.TxtRemark.Location = New System.Drawing.Point(128, 94)
+        Me.TxtRemark.Location = New System.Drawing.Point(100, 95)
         Me.TxtRemark.MaxLength = 100
         Me.TxtRemark.Name = "TxtRemark"
-        Me.TxtRemark.Size = New System.Drawing.Size(711, 23)
+        Me.TxtRemark.Size = New System.Drawing.Size(350, 23)
         Me.TxtRemark.TabIndex = 24
         '
         'Label34
@@ -804,7 +804,7 @@ Partial Class Billing
         Me.Label34.AutoSize = True
         Me.Label34.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label34.ForeColor = System.Drawing.Color.Black
-        Me.Label34.Location = New System.Drawing.Point(36, 99)
+        Me.Label34.Location = New System.Drawing.Point(12, 98)
         Me.Label34.Name = "Label34"
         Me.Label34.Size = New System.Drawing.Size(54, 17)
         Me.Label34.TabIndex = 179
@@ -815,7 +815,7 @@ Partial Class Billing
         '
         Me.CmbPaytype.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.CmbPaytype.Items.AddRange(New Object() {"Credit", "Cash"})
-        Me.CmbPaytype.Location = New System.Drawing.Point(8, 38)
+        Me.CmbPaytype.Location = New System.Drawing.Point(643, 63)
         Me.CmbPaytype.Name = "CmbPaytype"
         Me.CmbPaytype.Size = New System.Drawing.Size(120, 22)
         Me.Controls.Add(Me.CmbPaytype)
@@ -836,14 +836,14 @@ Partial Class Billing
         '
         'TxtSoNo
         '
-        Me.TxtSoNo.Location = New System.Drawing.Point(138, 38)
+        Me.TxtSoNo.Location = New System.Drawing.Point(873, 121)
         Me.TxtSoNo.Name = "TxtSoNo"
-        Me.TxtSoNo.Size = New System.Drawing.Size(120, 22)
+        Me.TxtSoNo.Size = New System.Drawing.Size(121, 22)
         Me.Controls.Add(Me.TxtSoNo)
         '
         'ChkExport
         '
-        Me.ChkExport.Location = New System.Drawing.Point(268, 38)
+        Me.ChkExport.Location = New System.Drawing.Point(473, 181)
         Me.ChkExport.Name = "ChkExport"
         Me.ChkExport.Size = New System.Drawing.Size(100, 20)
         Me.ChkExport.Text = "Export"
@@ -856,7 +856,7 @@ Partial Class Billing
         Me.PnlCurrency.Controls.Add(Me.TxtCurcod)
         Me.PnlCurrency.Controls.Add(Me.Label47)
         Me.PnlCurrency.Controls.Add(Me.LblCurrency)
-        Me.PnlCurrency.Location = New System.Drawing.Point(373, 91)
+        Me.PnlCurrency.Location = New System.Drawing.Point(688, 175)
         Me.PnlCurrency.Name = "PnlCurrency"
         Me.PnlCurrency.Size = New System.Drawing.Size(502, 38)
         Me.PnlCurrency.TabIndex = 9
@@ -917,7 +917,7 @@ Partial Class Billing
         '
         'ChkTax
         '
-        Me.ChkTax.Location = New System.Drawing.Point(398, 38)
+        Me.ChkTax.Location = New System.Drawing.Point(583, 181)
         Me.ChkTax.Name = "ChkTax"
         Me.ChkTax.Size = New System.Drawing.Size(100, 20)
         Me.ChkTax.Text = "Tax"
@@ -925,7 +925,7 @@ Partial Class Billing
         '
         'lblPoints
         '
-        Me.lblPoints.Location = New System.Drawing.Point(528, 38)
+        Me.lblPoints.Location = New System.Drawing.Point(336, 182)
         Me.lblPoints.Name = "lblPoints"
         Me.lblPoints.Size = New System.Drawing.Size(100, 20)
         Me.lblPoints.Text = "Points"
@@ -933,9 +933,9 @@ Partial Class Billing
         '
         'Lblcapmob
         '
-        Me.Lblcapmob.Location = New System.Drawing.Point(658, 38)
+        Me.Lblcapmob.Location = New System.Drawing.Point(20, 182)
         Me.Lblcapmob.Name = "Lblcapmob"
-        Me.Lblcapmob.Size = New System.Drawing.Size(100, 20)
+        Me.Lblcapmob.Size = New System.Drawing.Size(70, 20)
         Me.Lblcapmob.Text = "Mobile"
         Me.Controls.Add(Me.Lblcapmob)
         Me.PanelMain.Controls.Add(Me.BtnSub)

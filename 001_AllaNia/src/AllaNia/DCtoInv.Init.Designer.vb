@@ -1490,7 +1490,7 @@ Partial Class DCtoInv
         '
         'TextBox1
         '
-        Me.TextBox1.Location = New System.Drawing.Point(8, 8)
+        Me.TextBox1.Location = New System.Drawing.Point(1198, 179)
         Me.TextBox1.Name = "TextBox1"
         Me.TextBox1.Size = New System.Drawing.Size(120, 22)
         Me.Controls.Add(Me.TextBox1)
@@ -1525,7 +1525,7 @@ Partial Class DCtoInv
         '
         Me.CmbBtyp.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.CmbBtyp.Items.AddRange(New Object() {"Sales", "Branch Transfer", "DC"})
-        Me.CmbBtyp.Location = New System.Drawing.Point(398, 8)
+        Me.CmbBtyp.Location = New System.Drawing.Point(230, 27)
         Me.CmbBtyp.Name = "CmbBtyp"
         Me.CmbBtyp.Size = New System.Drawing.Size(120, 22)
         '
@@ -1705,7 +1705,7 @@ Partial Class DCtoInv
         Me.Label1.AutoSize = True
         Me.Label1.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label1.ForeColor = System.Drawing.Color.Black
-        Me.Label1.Location = New System.Drawing.Point(186, 13)
+        Me.Label1.Location = New System.Drawing.Point(1215, 98)
         Me.Label1.Name = "Label1"
         Me.Label1.Size = New System.Drawing.Size(22, 17)
         Me.Label1.TabIndex = 106
@@ -1715,15 +1715,15 @@ Partial Class DCtoInv
         '
         Me.TxtRemark.Font = New System.Drawing.Font("Segoe UI Semibold", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.TxtRemark.ForeColor = System.Drawing.Color.Black
-        Me.TxtRemark.Location = New System.Drawing.Point(128, 94)
+        Me.TxtRemark.Location = New System.Drawing.Point(100, 95)
         Me.TxtRemark.MaxLength = 100
         Me.TxtRemark.Name = "TxtRemark"
-        Me.TxtRemark.Size = New System.Drawing.Size(711, 23)
+        Me.TxtRemark.Size = New System.Drawing.Size(350, 23)
         Me.TxtRemark.TabIndex = 24
         '
         'TxtIdisamt
         '
-        Me.TxtIdisamt.Location = New System.Drawing.Point(658, 8)
+        Me.TxtIdisamt.Location = New System.Drawing.Point(1003, 150)
         Me.TxtIdisamt.Name = "TxtIdisamt"
         Me.TxtIdisamt.Size = New System.Drawing.Size(120, 22)
         '
@@ -1734,7 +1734,7 @@ Partial Class DCtoInv
         Me.TxtMob.Font = New System.Drawing.Font("Calibri", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.TxtMob.ForeColor = System.Drawing.Color.RoyalBlue
         Me.TxtMob.HideSelection = False
-        Me.TxtMob.Location = New System.Drawing.Point(59, 22)
+        Me.TxtMob.Location = New System.Drawing.Point(108, 177)
         Me.TxtMob.MaxLength = 20
         Me.TxtMob.Name = "TxtMob"
         Me.TxtMob.Size = New System.Drawing.Size(164, 27)
@@ -1746,7 +1746,7 @@ Partial Class DCtoInv
         Me.Label33.AutoSize = True
         Me.Label33.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label33.ForeColor = System.Drawing.Color.Black
-        Me.Label33.Location = New System.Drawing.Point(15, 41)
+        Me.Label33.Location = New System.Drawing.Point(775, 69)
         Me.Label33.Name = "Label33"
         Me.Label33.Size = New System.Drawing.Size(51, 17)
         Me.Label33.TabIndex = 175
@@ -1768,9 +1768,9 @@ Partial Class DCtoInv
         '
         'TxtSoNo
         '
-        Me.TxtSoNo.Location = New System.Drawing.Point(138, 38)
+        Me.TxtSoNo.Location = New System.Drawing.Point(873, 121)
         Me.TxtSoNo.Name = "TxtSoNo"
-        Me.TxtSoNo.Size = New System.Drawing.Size(120, 22)
+        Me.TxtSoNo.Size = New System.Drawing.Size(121, 22)
         '
         'PanelNotes
         '
@@ -1822,7 +1822,7 @@ Partial Class DCtoInv
         '
         'ChkExport
         '
-        Me.ChkExport.Location = New System.Drawing.Point(268, 38)
+        Me.ChkExport.Location = New System.Drawing.Point(473, 181)
         Me.ChkExport.Name = "ChkExport"
         Me.ChkExport.Size = New System.Drawing.Size(100, 20)
         Me.ChkExport.Text = "Export"
@@ -1834,7 +1834,7 @@ Partial Class DCtoInv
         Me.PnlCurrency.Controls.Add(Me.TxtCurcod)
         Me.PnlCurrency.Controls.Add(Me.Label47)
         Me.PnlCurrency.Controls.Add(Me.LblCurrency)
-        Me.PnlCurrency.Location = New System.Drawing.Point(373, 91)
+        Me.PnlCurrency.Location = New System.Drawing.Point(688, 175)
         Me.PnlCurrency.Name = "PnlCurrency"
         Me.PnlCurrency.Size = New System.Drawing.Size(502, 38)
         Me.PnlCurrency.TabIndex = 9
@@ -1842,7 +1842,7 @@ Partial Class DCtoInv
         '
         'ChkTax
         '
-        Me.ChkTax.Location = New System.Drawing.Point(398, 38)
+        Me.ChkTax.Location = New System.Drawing.Point(583, 181)
         Me.ChkTax.Name = "ChkTax"
         Me.ChkTax.Size = New System.Drawing.Size(100, 20)
         Me.ChkTax.Text = "Tax"
@@ -1932,7 +1932,7 @@ Partial Class DCtoInv
         Me.DtlPanel.Controls.Add(Me.txtBranch)
         Me.DtlPanel.Location = New System.Drawing.Point(0, 1)
         Me.DtlPanel.Name = "DtlPanel"
-        Me.DtlPanel.Size = New System.Drawing.Size(1320, 120)
+        Me.DtlPanel.Size = New System.Drawing.Size(1320, 160)
         Me.DtlPanel.TabIndex = 0
         '
         'CmbRtyp
@@ -1942,7 +1942,7 @@ Partial Class DCtoInv
         Me.CmbRtyp.ForeColor = System.Drawing.Color.MidnightBlue
         Me.CmbRtyp.FormattingEnabled = True
         Me.CmbRtyp.Items.AddRange(New Object() {"Retail", "Wholesale", "Contract"})
-        Me.CmbRtyp.Location = New System.Drawing.Point(226, 17)
+        Me.CmbRtyp.Location = New System.Drawing.Point(473, 61)
         Me.CmbRtyp.Name = "CmbRtyp"
         Me.CmbRtyp.Size = New System.Drawing.Size(162, 27)
         Me.CmbRtyp.TabIndex = 2
@@ -1954,7 +1954,7 @@ Partial Class DCtoInv
         Me.DtpOrdt.DropDownAlign = System.Windows.Forms.LeftRightAlignment.Right
         Me.DtpOrdt.Font = New System.Drawing.Font("Segoe UI Semibold", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.DtpOrdt.Format = System.Windows.Forms.DateTimePickerFormat.Custom
-        Me.DtpOrdt.Location = New System.Drawing.Point(855, 38)
+        Me.DtpOrdt.Location = New System.Drawing.Point(865, 37)
         Me.DtpOrdt.Name = "DtpOrdt"
         Me.DtpOrdt.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.DtpOrdt.Size = New System.Drawing.Size(121, 23)
@@ -1968,19 +1968,19 @@ Partial Class DCtoInv
         Me.TxtShip1.Font = New System.Drawing.Font("Calibri", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.TxtShip1.ForeColor = System.Drawing.Color.RoyalBlue
         Me.TxtShip1.HideSelection = False
-        Me.TxtShip1.Location = New System.Drawing.Point(398, 53)
+        Me.TxtShip1.Location = New System.Drawing.Point(473, 92)
         Me.TxtShip1.MaxLength = 50
         Me.TxtShip1.Name = "TxtShip1"
-        Me.TxtShip1.Size = New System.Drawing.Size(455, 23)
+        Me.TxtShip1.Size = New System.Drawing.Size(300, 23)
         Me.TxtShip1.TabIndex = 4
         '
         'TxtRc
         '
         Me.TxtRc.Font = New System.Drawing.Font("Segoe UI Semibold", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.TxtRc.ForeColor = System.Drawing.Color.Black
-        Me.TxtRc.Location = New System.Drawing.Point(128, 41)
+        Me.TxtRc.Location = New System.Drawing.Point(100, 66)
         Me.TxtRc.Name = "TxtRc"
-        Me.TxtRc.Size = New System.Drawing.Size(96, 23)
+        Me.TxtRc.Size = New System.Drawing.Size(120, 23)
         Me.TxtRc.TabIndex = 4
         '
         'Label13
@@ -1988,7 +1988,7 @@ Partial Class DCtoInv
         Me.Label13.AutoSize = True
         Me.Label13.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label13.ForeColor = System.Drawing.Color.Black
-        Me.Label13.Location = New System.Drawing.Point(36, 44)
+        Me.Label13.Location = New System.Drawing.Point(12, 69)
         Me.Label13.Name = "Label13"
         Me.Label13.Size = New System.Drawing.Size(76, 17)
         Me.Label13.TabIndex = 31
@@ -2013,7 +2013,7 @@ Partial Class DCtoInv
         Me.Label8.AutoSize = True
         Me.Label8.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label8.ForeColor = System.Drawing.Color.Black
-        Me.Label8.Location = New System.Drawing.Point(776, 40)
+        Me.Label8.Location = New System.Drawing.Point(1130, 40)
         Me.Label8.Name = "Label8"
         Me.Label8.Size = New System.Drawing.Size(36, 17)
         Me.Label8.TabIndex = 32
@@ -2052,7 +2052,7 @@ Partial Class DCtoInv
         Me.LblBranchCap.AutoSize = True
         Me.LblBranchCap.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LblBranchCap.ForeColor = System.Drawing.Color.Black
-        Me.LblBranchCap.Location = New System.Drawing.Point(36, 15)
+        Me.LblBranchCap.Location = New System.Drawing.Point(12, 11)
         Me.LblBranchCap.Name = "LblBranchCap"
         Me.LblBranchCap.Size = New System.Drawing.Size(42, 17)
         Me.LblBranchCap.TabIndex = 32
@@ -2064,7 +2064,7 @@ Partial Class DCtoInv
         Me.Label2.AutoSize = True
         Me.Label2.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label2.ForeColor = System.Drawing.Color.Black
-        Me.Label2.Location = New System.Drawing.Point(36, 69)
+        Me.Label2.Location = New System.Drawing.Point(775, 40)
         Me.Label2.Name = "Label2"
         Me.Label2.Size = New System.Drawing.Size(83, 17)
         Me.Label2.TabIndex = 181
@@ -2075,10 +2075,10 @@ Partial Class DCtoInv
         Me.LblBranch.BackColor = System.Drawing.Color.WhiteSmoke
         Me.LblBranch.Font = New System.Drawing.Font("Segoe UI Semibold", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LblBranch.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
-        Me.LblBranch.Location = New System.Drawing.Point(227, 12)
+        Me.LblBranch.Location = New System.Drawing.Point(226, 8)
         Me.LblBranch.Name = "LblBranch"
         Me.LblBranch.ReadOnly = True
-        Me.LblBranch.Size = New System.Drawing.Size(261, 23)
+        Me.LblBranch.Size = New System.Drawing.Size(224, 23)
         Me.LblBranch.TabIndex = 1
         Me.LblBranch.TabStop = False
         '
@@ -2089,15 +2089,15 @@ Partial Class DCtoInv
         Me.TxtShip3.Font = New System.Drawing.Font("Calibri", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.TxtShip3.ForeColor = System.Drawing.Color.RoyalBlue
         Me.TxtShip3.HideSelection = False
-        Me.TxtShip3.Location = New System.Drawing.Point(398, 101)
+        Me.TxtShip3.Location = New System.Drawing.Point(473, 150)
         Me.TxtShip3.MaxLength = 50
         Me.TxtShip3.Name = "TxtShip3"
-        Me.TxtShip3.Size = New System.Drawing.Size(455, 23)
+        Me.TxtShip3.Size = New System.Drawing.Size(300, 23)
         Me.TxtShip3.TabIndex = 6
         '
         'txtorderno
         '
-        Me.txtorderno.Location = New System.Drawing.Point(8, 8)
+        Me.txtorderno.Location = New System.Drawing.Point(1003, 92)
         Me.txtorderno.Name = "txtorderno"
         Me.txtorderno.Size = New System.Drawing.Size(120, 22)
         '
@@ -2106,10 +2106,10 @@ Partial Class DCtoInv
         Me.LblRc.BackColor = System.Drawing.Color.WhiteSmoke
         Me.LblRc.Font = New System.Drawing.Font("Segoe UI Semibold", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LblRc.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
-        Me.LblRc.Location = New System.Drawing.Point(227, 41)
+        Me.LblRc.Location = New System.Drawing.Point(226, 66)
         Me.LblRc.Name = "LblRc"
         Me.LblRc.ReadOnly = True
-        Me.LblRc.Size = New System.Drawing.Size(261, 23)
+        Me.LblRc.Size = New System.Drawing.Size(224, 23)
         Me.LblRc.TabIndex = 5
         Me.LblRc.TabStop = False
         '
@@ -2118,10 +2118,10 @@ Partial Class DCtoInv
         Me.LblCrcode.BackColor = System.Drawing.Color.WhiteSmoke
         Me.LblCrcode.Font = New System.Drawing.Font("Segoe UI Semibold", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LblCrcode.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
-        Me.LblCrcode.Location = New System.Drawing.Point(227, 41)
+        Me.LblCrcode.Location = New System.Drawing.Point(226, 37)
         Me.LblCrcode.Name = "LblCrcode"
         Me.LblCrcode.ReadOnly = True
-        Me.LblCrcode.Size = New System.Drawing.Size(256, 23)
+        Me.LblCrcode.Size = New System.Drawing.Size(224, 23)
         Me.LblCrcode.TabIndex = 3
         Me.LblCrcode.TabStop = False
         '
@@ -2129,10 +2129,10 @@ Partial Class DCtoInv
         '
         Me.txtBranch.Font = New System.Drawing.Font("Segoe UI Semibold", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtBranch.ForeColor = System.Drawing.Color.Black
-        Me.txtBranch.Location = New System.Drawing.Point(128, 12)
+        Me.txtBranch.Location = New System.Drawing.Point(100, 8)
         Me.txtBranch.MaxLength = 3
         Me.txtBranch.Name = "txtBranch"
-        Me.txtBranch.Size = New System.Drawing.Size(96, 23)
+        Me.txtBranch.Size = New System.Drawing.Size(120, 23)
         Me.txtBranch.TabIndex = 0
         Me.txtBranch.Visible = False
         '
@@ -2140,9 +2140,9 @@ Partial Class DCtoInv
         '
         Me.TxtCrCode.Font = New System.Drawing.Font("Segoe UI Semibold", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.TxtCrCode.ForeColor = System.Drawing.Color.Black
-        Me.TxtCrCode.Location = New System.Drawing.Point(92, 42)
+        Me.TxtCrCode.Location = New System.Drawing.Point(100, 37)
         Me.TxtCrCode.Name = "TxtCrCode"
-        Me.TxtCrCode.Size = New System.Drawing.Size(124, 23)
+        Me.TxtCrCode.Size = New System.Drawing.Size(120, 23)
         Me.TxtCrCode.TabIndex = 2
         '
         'PanelMain
@@ -2243,7 +2243,7 @@ Partial Class DCtoInv
         '
         'LblBillno
         '
-        Me.LblBillno.Location = New System.Drawing.Point(138, 8)
+        Me.LblBillno.Location = New System.Drawing.Point(1003, 63)
         Me.LblBillno.Name = "LblBillno"
         Me.LblBillno.Size = New System.Drawing.Size(120, 22)
         '
@@ -2264,7 +2264,7 @@ Partial Class DCtoInv
         '
         Me.CmbCopyFormat.Font = New System.Drawing.Font("Segoe UI Semibold", 9.0!, System.Drawing.FontStyle.Bold)
         Me.CmbCopyFormat.FormattingEnabled = True
-        Me.CmbCopyFormat.Location = New System.Drawing.Point(590, 14)
+        Me.CmbCopyFormat.Location = New System.Drawing.Point(865, 8)
         Me.CmbCopyFormat.Name = "CmbCopyFormat"
         Me.CmbCopyFormat.Size = New System.Drawing.Size(121, 23)
         Me.CmbCopyFormat.TabIndex = 16
@@ -2277,10 +2277,10 @@ Partial Class DCtoInv
         Me.TxtShip2.Font = New System.Drawing.Font("Calibri", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.TxtShip2.ForeColor = System.Drawing.Color.RoyalBlue
         Me.TxtShip2.HideSelection = False
-        Me.TxtShip2.Location = New System.Drawing.Point(398, 79)
+        Me.TxtShip2.Location = New System.Drawing.Point(473, 121)
         Me.TxtShip2.MaxLength = 50
         Me.TxtShip2.Name = "TxtShip2"
-        Me.TxtShip2.Size = New System.Drawing.Size(455, 23)
+        Me.TxtShip2.Size = New System.Drawing.Size(300, 23)
         Me.TxtShip2.TabIndex = 5
         '
         'Label11
@@ -2288,7 +2288,7 @@ Partial Class DCtoInv
         Me.Label11.AutoSize = True
         Me.Label11.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label11.ForeColor = System.Drawing.Color.Black
-        Me.Label11.Location = New System.Drawing.Point(509, 14)
+        Me.Label11.Location = New System.Drawing.Point(775, 11)
         Me.Label11.Name = "Label11"
         Me.Label11.Size = New System.Drawing.Size(52, 17)
         Me.Label11.TabIndex = 32
@@ -2368,7 +2368,7 @@ Partial Class DCtoInv
         Me.Label15.AutoSize = True
         Me.Label15.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label15.ForeColor = System.Drawing.Color.Black
-        Me.Label15.Location = New System.Drawing.Point(6, 13)
+        Me.Label15.Location = New System.Drawing.Point(1130, 99)
         Me.Label15.Name = "Label15"
         Me.Label15.Size = New System.Drawing.Size(72, 17)
         Me.Label15.TabIndex = 104
@@ -2423,7 +2423,7 @@ Partial Class DCtoInv
         '
         'TxtDisper
         '
-        Me.TxtDisper.Location = New System.Drawing.Point(268, 8)
+        Me.TxtDisper.Location = New System.Drawing.Point(1003, 121)
         Me.TxtDisper.Name = "TxtDisper"
         Me.TxtDisper.Size = New System.Drawing.Size(120, 22)
         '
@@ -2432,7 +2432,7 @@ Partial Class DCtoInv
         Me.Label3.AutoSize = True
         Me.Label3.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label3.ForeColor = System.Drawing.Color.Black
-        Me.Label3.Location = New System.Drawing.Point(528, 47)
+        Me.Label3.Location = New System.Drawing.Point(1130, 69)
         Me.Label3.Name = "Label3"
         Me.Label3.Size = New System.Drawing.Size(30, 17)
         Me.Label3.TabIndex = 179

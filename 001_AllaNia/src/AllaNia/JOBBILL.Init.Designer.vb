@@ -1105,7 +1105,7 @@ Partial Class JOBBILL
         Me.DtlPanel.Controls.Add(Me.txtBranch)
         Me.DtlPanel.Location = New System.Drawing.Point(0, 1)
         Me.DtlPanel.Name = "DtlPanel"
-        Me.DtlPanel.Size = New System.Drawing.Size(1320, 120)
+        Me.DtlPanel.Size = New System.Drawing.Size(1320, 160)
         Me.DtlPanel.TabIndex = 0
         '
         'CmbRtyp
@@ -1115,7 +1115,7 @@ Partial Class JOBBILL
         Me.CmbRtyp.ForeColor = System.Drawing.Color.MidnightBlue
         Me.CmbRtyp.FormattingEnabled = True
         Me.CmbRtyp.Items.AddRange(New Object() {"Retail", "Wholesale", "Contract"})
-        Me.CmbRtyp.Location = New System.Drawing.Point(226, 17)
+        Me.CmbRtyp.Location = New System.Drawing.Point(473, 61)
         Me.CmbRtyp.Name = "CmbRtyp"
         Me.CmbRtyp.Size = New System.Drawing.Size(162, 27)
         Me.CmbRtyp.TabIndex = 2
@@ -1127,10 +1127,10 @@ Partial Class JOBBILL
         Me.DtpOrdt.DropDownAlign = System.Windows.Forms.LeftRightAlignment.Right
         Me.DtpOrdt.Font = New System.Drawing.Font("Segoe UI Semibold", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.DtpOrdt.Format = System.Windows.Forms.DateTimePickerFormat.Custom
-        Me.DtpOrdt.Location = New System.Drawing.Point(855, 38)
+        Me.DtpOrdt.Location = New System.Drawing.Point(800, 37)
         Me.DtpOrdt.Name = "DtpOrdt"
         Me.DtpOrdt.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.DtpOrdt.Size = New System.Drawing.Size(121, 23)
+        Me.DtpOrdt.Size = New System.Drawing.Size(115, 23)
         Me.DtpOrdt.TabIndex = 11
         Me.DtpOrdt.TabStop = False
         '
@@ -1141,19 +1141,19 @@ Partial Class JOBBILL
         Me.TxtShip1.Font = New System.Drawing.Font("Calibri", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.TxtShip1.ForeColor = System.Drawing.Color.RoyalBlue
         Me.TxtShip1.HideSelection = False
-        Me.TxtShip1.Location = New System.Drawing.Point(398, 53)
+        Me.TxtShip1.Location = New System.Drawing.Point(473, 92)
         Me.TxtShip1.MaxLength = 50
         Me.TxtShip1.Name = "TxtShip1"
-        Me.TxtShip1.Size = New System.Drawing.Size(455, 23)
+        Me.TxtShip1.Size = New System.Drawing.Size(250, 23)
         Me.TxtShip1.TabIndex = 4
         '
         'TxtRc
         '
         Me.TxtRc.Font = New System.Drawing.Font("Segoe UI Semibold", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.TxtRc.ForeColor = System.Drawing.Color.Black
-        Me.TxtRc.Location = New System.Drawing.Point(128, 41)
+        Me.TxtRc.Location = New System.Drawing.Point(100, 66)
         Me.TxtRc.Name = "TxtRc"
-        Me.TxtRc.Size = New System.Drawing.Size(96, 23)
+        Me.TxtRc.Size = New System.Drawing.Size(120, 23)
         Me.TxtRc.TabIndex = 4
         '
         'Label13
@@ -1161,7 +1161,7 @@ Partial Class JOBBILL
         Me.Label13.AutoSize = True
         Me.Label13.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label13.ForeColor = System.Drawing.Color.Black
-        Me.Label13.Location = New System.Drawing.Point(36, 44)
+        Me.Label13.Location = New System.Drawing.Point(12, 69)
         Me.Label13.Name = "Label13"
         Me.Label13.Size = New System.Drawing.Size(76, 17)
         Me.Label13.TabIndex = 31
@@ -1186,7 +1186,7 @@ Partial Class JOBBILL
         Me.Label8.AutoSize = True
         Me.Label8.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label8.ForeColor = System.Drawing.Color.Black
-        Me.Label8.Location = New System.Drawing.Point(776, 40)
+        Me.Label8.Location = New System.Drawing.Point(725, 98)
         Me.Label8.Name = "Label8"
         Me.Label8.Size = New System.Drawing.Size(36, 17)
         Me.Label8.TabIndex = 32
@@ -1225,7 +1225,7 @@ Partial Class JOBBILL
         Me.LblBranchCap.AutoSize = True
         Me.LblBranchCap.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LblBranchCap.ForeColor = System.Drawing.Color.Black
-        Me.LblBranchCap.Location = New System.Drawing.Point(36, 15)
+        Me.LblBranchCap.Location = New System.Drawing.Point(12, 11)
         Me.LblBranchCap.Name = "LblBranchCap"
         Me.LblBranchCap.Size = New System.Drawing.Size(42, 17)
         Me.LblBranchCap.TabIndex = 32
@@ -1237,7 +1237,7 @@ Partial Class JOBBILL
         Me.Label2.AutoSize = True
         Me.Label2.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label2.ForeColor = System.Drawing.Color.Black
-        Me.Label2.Location = New System.Drawing.Point(36, 69)
+        Me.Label2.Location = New System.Drawing.Point(725, 40)
         Me.Label2.Name = "Label2"
         Me.Label2.Size = New System.Drawing.Size(83, 17)
         Me.Label2.TabIndex = 181
@@ -1248,10 +1248,10 @@ Partial Class JOBBILL
         Me.LblBranch.BackColor = System.Drawing.Color.WhiteSmoke
         Me.LblBranch.Font = New System.Drawing.Font("Segoe UI Semibold", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LblBranch.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
-        Me.LblBranch.Location = New System.Drawing.Point(227, 12)
+        Me.LblBranch.Location = New System.Drawing.Point(226, 8)
         Me.LblBranch.Name = "LblBranch"
         Me.LblBranch.ReadOnly = True
-        Me.LblBranch.Size = New System.Drawing.Size(261, 23)
+        Me.LblBranch.Size = New System.Drawing.Size(224, 23)
         Me.LblBranch.TabIndex = 1
         Me.LblBranch.TabStop = False
         '
@@ -1262,27 +1262,27 @@ Partial Class JOBBILL
         Me.TxtShip3.Font = New System.Drawing.Font("Calibri", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.TxtShip3.ForeColor = System.Drawing.Color.RoyalBlue
         Me.TxtShip3.HideSelection = False
-        Me.TxtShip3.Location = New System.Drawing.Point(398, 101)
+        Me.TxtShip3.Location = New System.Drawing.Point(473, 150)
         Me.TxtShip3.MaxLength = 50
         Me.TxtShip3.Name = "TxtShip3"
-        Me.TxtShip3.Size = New System.Drawing.Size(455, 23)
+        Me.TxtShip3.Size = New System.Drawing.Size(250, 23)
         Me.TxtShip3.TabIndex = 6
         '
         'txtorderno
         '
-        Me.txtorderno.Location = New System.Drawing.Point(8, 8)
+        Me.txtorderno.Location = New System.Drawing.Point(808, 121)
         Me.txtorderno.Name = "txtorderno"
-        Me.txtorderno.Size = New System.Drawing.Size(120, 22)
+        Me.txtorderno.Size = New System.Drawing.Size(115, 22)
         '
         'LblRc
         '
         Me.LblRc.BackColor = System.Drawing.Color.WhiteSmoke
         Me.LblRc.Font = New System.Drawing.Font("Segoe UI Semibold", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LblRc.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
-        Me.LblRc.Location = New System.Drawing.Point(227, 41)
+        Me.LblRc.Location = New System.Drawing.Point(226, 66)
         Me.LblRc.Name = "LblRc"
         Me.LblRc.ReadOnly = True
-        Me.LblRc.Size = New System.Drawing.Size(261, 23)
+        Me.LblRc.Size = New System.Drawing.Size(224, 23)
         Me.LblRc.TabIndex = 5
         Me.LblRc.TabStop = False
         '
@@ -1291,10 +1291,10 @@ Partial Class JOBBILL
         Me.LblCrcode.BackColor = System.Drawing.Color.WhiteSmoke
         Me.LblCrcode.Font = New System.Drawing.Font("Segoe UI Semibold", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LblCrcode.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
-        Me.LblCrcode.Location = New System.Drawing.Point(227, 41)
+        Me.LblCrcode.Location = New System.Drawing.Point(226, 37)
         Me.LblCrcode.Name = "LblCrcode"
         Me.LblCrcode.ReadOnly = True
-        Me.LblCrcode.Size = New System.Drawing.Size(256, 23)
+        Me.LblCrcode.Size = New System.Drawing.Size(224, 23)
         Me.LblCrcode.TabIndex = 3
         Me.LblCrcode.TabStop = False
         '
@@ -1302,10 +1302,10 @@ Partial Class JOBBILL
         '
         Me.txtBranch.Font = New System.Drawing.Font("Segoe UI Semibold", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtBranch.ForeColor = System.Drawing.Color.Black
-        Me.txtBranch.Location = New System.Drawing.Point(128, 12)
+        Me.txtBranch.Location = New System.Drawing.Point(100, 8)
         Me.txtBranch.MaxLength = 3
         Me.txtBranch.Name = "txtBranch"
-        Me.txtBranch.Size = New System.Drawing.Size(96, 23)
+        Me.txtBranch.Size = New System.Drawing.Size(120, 23)
         Me.txtBranch.TabIndex = 0
         Me.txtBranch.Visible = False
         '
@@ -1313,9 +1313,9 @@ Partial Class JOBBILL
         '
         Me.TxtCrCode.Font = New System.Drawing.Font("Segoe UI Semibold", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.TxtCrCode.ForeColor = System.Drawing.Color.Black
-        Me.TxtCrCode.Location = New System.Drawing.Point(92, 42)
+        Me.TxtCrCode.Location = New System.Drawing.Point(100, 37)
         Me.TxtCrCode.Name = "TxtCrCode"
-        Me.TxtCrCode.Size = New System.Drawing.Size(124, 23)
+        Me.TxtCrCode.Size = New System.Drawing.Size(120, 23)
         Me.TxtCrCode.TabIndex = 2
         '
         'PanelMain
@@ -1412,9 +1412,9 @@ Partial Class JOBBILL
         '
         'LblBillno
         '
-        Me.LblBillno.Location = New System.Drawing.Point(138, 8)
+        Me.LblBillno.Location = New System.Drawing.Point(933, 63)
         Me.LblBillno.Name = "LblBillno"
-        Me.LblBillno.Size = New System.Drawing.Size(120, 22)
+        Me.LblBillno.Size = New System.Drawing.Size(115, 22)
         '
         'Label10
         '
@@ -1433,9 +1433,9 @@ Partial Class JOBBILL
         '
         Me.CmbCopyFormat.Font = New System.Drawing.Font("Segoe UI Semibold", 9.0!, System.Drawing.FontStyle.Bold)
         Me.CmbCopyFormat.FormattingEnabled = True
-        Me.CmbCopyFormat.Location = New System.Drawing.Point(590, 14)
+        Me.CmbCopyFormat.Location = New System.Drawing.Point(800, 8)
         Me.CmbCopyFormat.Name = "CmbCopyFormat"
-        Me.CmbCopyFormat.Size = New System.Drawing.Size(121, 23)
+        Me.CmbCopyFormat.Size = New System.Drawing.Size(115, 23)
         Me.CmbCopyFormat.TabIndex = 16
         Me.CmbCopyFormat.TabStop = False
         '
@@ -1446,10 +1446,10 @@ Partial Class JOBBILL
         Me.TxtShip2.Font = New System.Drawing.Font("Calibri", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.TxtShip2.ForeColor = System.Drawing.Color.RoyalBlue
         Me.TxtShip2.HideSelection = False
-        Me.TxtShip2.Location = New System.Drawing.Point(398, 79)
+        Me.TxtShip2.Location = New System.Drawing.Point(473, 121)
         Me.TxtShip2.MaxLength = 50
         Me.TxtShip2.Name = "TxtShip2"
-        Me.TxtShip2.Size = New System.Drawing.Size(455, 23)
+        Me.TxtShip2.Size = New System.Drawing.Size(250, 23)
         Me.TxtShip2.TabIndex = 5
         '
         'Label11
@@ -1457,7 +1457,7 @@ Partial Class JOBBILL
         Me.Label11.AutoSize = True
         Me.Label11.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label11.ForeColor = System.Drawing.Color.Black
-        Me.Label11.Location = New System.Drawing.Point(509, 14)
+        Me.Label11.Location = New System.Drawing.Point(725, 11)
         Me.Label11.Name = "Label11"
         Me.Label11.Size = New System.Drawing.Size(52, 17)
         Me.Label11.TabIndex = 32
@@ -1592,16 +1592,16 @@ Partial Class JOBBILL
         '
         'TxtDisper
         '
-        Me.TxtDisper.Location = New System.Drawing.Point(268, 8)
+        Me.TxtDisper.Location = New System.Drawing.Point(933, 92)
         Me.TxtDisper.Name = "TxtDisper"
-        Me.TxtDisper.Size = New System.Drawing.Size(120, 22)
+        Me.TxtDisper.Size = New System.Drawing.Size(115, 22)
         '
         'Label3
         '
         Me.Label3.AutoSize = True
         Me.Label3.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label3.ForeColor = System.Drawing.Color.Black
-        Me.Label3.Location = New System.Drawing.Point(528, 47)
+        Me.Label3.Location = New System.Drawing.Point(725, 127)
         Me.Label3.Name = "Label3"
         Me.Label3.Size = New System.Drawing.Size(30, 17)
         Me.Label3.TabIndex = 179
@@ -2274,9 +2274,9 @@ Partial Class JOBBILL
         '
         'TextBox1
         '
-        Me.TextBox1.Location = New System.Drawing.Point(8, 8)
+        Me.TextBox1.Location = New System.Drawing.Point(933, 150)
         Me.TextBox1.Name = "TextBox1"
-        Me.TextBox1.Size = New System.Drawing.Size(120, 22)
+        Me.TextBox1.Size = New System.Drawing.Size(115, 22)
         Me.Controls.Add(Me.TextBox1)
         '
         'Label25
@@ -2309,7 +2309,7 @@ Partial Class JOBBILL
         '
         Me.CmbBtyp.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.CmbBtyp.Items.AddRange(New Object() {"Sales", "Branch Transfer", "DC"})
-        Me.CmbBtyp.Location = New System.Drawing.Point(398, 8)
+        Me.CmbBtyp.Location = New System.Drawing.Point(230, 27)
         Me.CmbBtyp.Name = "CmbBtyp"
         Me.CmbBtyp.Size = New System.Drawing.Size(120, 22)
         '
@@ -2426,7 +2426,7 @@ Partial Class JOBBILL
         Me.Label1.AutoSize = True
         Me.Label1.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label1.ForeColor = System.Drawing.Color.Black
-        Me.Label1.Location = New System.Drawing.Point(186, 13)
+        Me.Label1.Location = New System.Drawing.Point(473, 182)
         Me.Label1.Name = "Label1"
         Me.Label1.Size = New System.Drawing.Size(22, 17)
         Me.Label1.TabIndex = 106
@@ -2437,17 +2437,17 @@ Partial Class JOBBILL
         '
         Me.TxtRemark.Font = New System.Drawing.Font("Segoe UI Semibold", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.TxtRemark.ForeColor = System.Drawing.Color.Black
-        Me.TxtRemark.Location = New System.Drawing.Point(128, 94)
+        Me.TxtRemark.Location = New System.Drawing.Point(100, 95)
         Me.TxtRemark.MaxLength = 100
         Me.TxtRemark.Name = "TxtRemark"
-        Me.TxtRemark.Size = New System.Drawing.Size(711, 23)
+        Me.TxtRemark.Size = New System.Drawing.Size(350, 23)
         Me.TxtRemark.TabIndex = 24
         '
         'TxtIdisamt
         '
-        Me.TxtIdisamt.Location = New System.Drawing.Point(658, 8)
+        Me.TxtIdisamt.Location = New System.Drawing.Point(933, 121)
         Me.TxtIdisamt.Name = "TxtIdisamt"
-        Me.TxtIdisamt.Size = New System.Drawing.Size(120, 22)
+        Me.TxtIdisamt.Size = New System.Drawing.Size(115, 22)
         '
         'TxtMob
         '
@@ -2456,7 +2456,7 @@ Partial Class JOBBILL
         Me.TxtMob.Font = New System.Drawing.Font("Calibri", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.TxtMob.ForeColor = System.Drawing.Color.RoyalBlue
         Me.TxtMob.HideSelection = False
-        Me.TxtMob.Location = New System.Drawing.Point(59, 22)
+        Me.TxtMob.Location = New System.Drawing.Point(108, 177)
         Me.TxtMob.MaxLength = 20
         Me.TxtMob.Name = "TxtMob"
         Me.TxtMob.Size = New System.Drawing.Size(164, 27)
@@ -2468,7 +2468,7 @@ Partial Class JOBBILL
         Me.Label33.AutoSize = True
         Me.Label33.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label33.ForeColor = System.Drawing.Color.Black
-        Me.Label33.Location = New System.Drawing.Point(15, 41)
+        Me.Label33.Location = New System.Drawing.Point(725, 69)
         Me.Label33.Name = "Label33"
         Me.Label33.Size = New System.Drawing.Size(51, 17)
         Me.Label33.TabIndex = 175
