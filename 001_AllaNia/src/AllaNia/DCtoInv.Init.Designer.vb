@@ -1490,7 +1490,7 @@ Partial Class DCtoInv
         '
         'TextBox1
         '
-        Me.TextBox1.Location = New System.Drawing.Point(1198, 179)
+        Me.TextBox1.Location = New System.Drawing.Point(473, 121)
         Me.TextBox1.Name = "TextBox1"
         Me.TextBox1.Size = New System.Drawing.Size(120, 22)
         Me.Controls.Add(Me.TextBox1)
@@ -1968,10 +1968,10 @@ Partial Class DCtoInv
         Me.TxtShip1.Font = New System.Drawing.Font("Calibri", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.TxtShip1.ForeColor = System.Drawing.Color.RoyalBlue
         Me.TxtShip1.HideSelection = False
-        Me.TxtShip1.Location = New System.Drawing.Point(473, 92)
+        Me.TxtShip1.Location = New System.Drawing.Point(360, 27)
         Me.TxtShip1.MaxLength = 50
         Me.TxtShip1.Name = "TxtShip1"
-        Me.TxtShip1.Size = New System.Drawing.Size(300, 23)
+        Me.TxtShip1.Size = New System.Drawing.Size(250, 23)
         Me.TxtShip1.TabIndex = 4
         '
         'TxtRc
@@ -2089,10 +2089,10 @@ Partial Class DCtoInv
         Me.TxtShip3.Font = New System.Drawing.Font("Calibri", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.TxtShip3.ForeColor = System.Drawing.Color.RoyalBlue
         Me.TxtShip3.HideSelection = False
-        Me.TxtShip3.Location = New System.Drawing.Point(473, 150)
+        Me.TxtShip3.Location = New System.Drawing.Point(870, 27)
         Me.TxtShip3.MaxLength = 50
         Me.TxtShip3.Name = "TxtShip3"
-        Me.TxtShip3.Size = New System.Drawing.Size(300, 23)
+        Me.TxtShip3.Size = New System.Drawing.Size(250, 23)
         Me.TxtShip3.TabIndex = 6
         '
         'txtorderno
@@ -2243,9 +2243,9 @@ Partial Class DCtoInv
         '
         'LblBillno
         '
-        Me.LblBillno.Location = New System.Drawing.Point(1003, 63)
+        Me.LblBillno.Location = New System.Drawing.Point(1125, 27)
         Me.LblBillno.Name = "LblBillno"
-        Me.LblBillno.Size = New System.Drawing.Size(120, 22)
+        Me.LblBillno.Size = New System.Drawing.Size(100, 22)
         '
         'Label10
         '
@@ -2277,10 +2277,10 @@ Partial Class DCtoInv
         Me.TxtShip2.Font = New System.Drawing.Font("Calibri", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.TxtShip2.ForeColor = System.Drawing.Color.RoyalBlue
         Me.TxtShip2.HideSelection = False
-        Me.TxtShip2.Location = New System.Drawing.Point(473, 121)
+        Me.TxtShip2.Location = New System.Drawing.Point(615, 27)
         Me.TxtShip2.MaxLength = 50
         Me.TxtShip2.Name = "TxtShip2"
-        Me.TxtShip2.Size = New System.Drawing.Size(300, 23)
+        Me.TxtShip2.Size = New System.Drawing.Size(250, 23)
         Me.TxtShip2.TabIndex = 5
         '
         'Label11
@@ -2423,9 +2423,9 @@ Partial Class DCtoInv
         '
         'TxtDisper
         '
-        Me.TxtDisper.Location = New System.Drawing.Point(1003, 121)
+        Me.TxtDisper.Location = New System.Drawing.Point(1230, 27)
         Me.TxtDisper.Name = "TxtDisper"
-        Me.TxtDisper.Size = New System.Drawing.Size(120, 22)
+        Me.TxtDisper.Size = New System.Drawing.Size(100, 22)
         '
         'Label3
         '

@@ -1141,10 +1141,10 @@ Partial Class JOBBILL
         Me.TxtShip1.Font = New System.Drawing.Font("Calibri", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.TxtShip1.ForeColor = System.Drawing.Color.RoyalBlue
         Me.TxtShip1.HideSelection = False
-        Me.TxtShip1.Location = New System.Drawing.Point(473, 92)
+        Me.TxtShip1.Location = New System.Drawing.Point(360, 27)
         Me.TxtShip1.MaxLength = 50
         Me.TxtShip1.Name = "TxtShip1"
-        Me.TxtShip1.Size = New System.Drawing.Size(250, 23)
+        Me.TxtShip1.Size = New System.Drawing.Size(230, 23)
         Me.TxtShip1.TabIndex = 4
         '
         'TxtRc
@@ -1262,10 +1262,10 @@ Partial Class JOBBILL
         Me.TxtShip3.Font = New System.Drawing.Font("Calibri", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.TxtShip3.ForeColor = System.Drawing.Color.RoyalBlue
         Me.TxtShip3.HideSelection = False
-        Me.TxtShip3.Location = New System.Drawing.Point(473, 150)
+        Me.TxtShip3.Location = New System.Drawing.Point(830, 27)
         Me.TxtShip3.MaxLength = 50
         Me.TxtShip3.Name = "TxtShip3"
-        Me.TxtShip3.Size = New System.Drawing.Size(250, 23)
+        Me.TxtShip3.Size = New System.Drawing.Size(230, 23)
         Me.TxtShip3.TabIndex = 6
         '
         'txtorderno
@@ -1412,9 +1412,9 @@ Partial Class JOBBILL
         '
         'LblBillno
         '
-        Me.LblBillno.Location = New System.Drawing.Point(933, 63)
+        Me.LblBillno.Location = New System.Drawing.Point(1065, 27)
         Me.LblBillno.Name = "LblBillno"
-        Me.LblBillno.Size = New System.Drawing.Size(115, 22)
+        Me.LblBillno.Size = New System.Drawing.Size(90, 22)
         '
         'Label10
         '
@@ -1446,10 +1446,10 @@ Partial Class JOBBILL
         Me.TxtShip2.Font = New System.Drawing.Font("Calibri", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.TxtShip2.ForeColor = System.Drawing.Color.RoyalBlue
         Me.TxtShip2.HideSelection = False
-        Me.TxtShip2.Location = New System.Drawing.Point(473, 121)
+        Me.TxtShip2.Location = New System.Drawing.Point(595, 27)
         Me.TxtShip2.MaxLength = 50
         Me.TxtShip2.Name = "TxtShip2"
-        Me.TxtShip2.Size = New System.Drawing.Size(250, 23)
+        Me.TxtShip2.Size = New System.Drawing.Size(230, 23)
         Me.TxtShip2.TabIndex = 5
         '
         'Label11
@@ -1592,9 +1592,9 @@ Partial Class JOBBILL
         '
         'TxtDisper
         '
-        Me.TxtDisper.Location = New System.Drawing.Point(933, 92)
+        Me.TxtDisper.Location = New System.Drawing.Point(1160, 27)
         Me.TxtDisper.Name = "TxtDisper"
-        Me.TxtDisper.Size = New System.Drawing.Size(115, 22)
+        Me.TxtDisper.Size = New System.Drawing.Size(90, 22)
         '
         'Label3
         '
@@ -2274,7 +2274,7 @@ Partial Class JOBBILL
         '
         'TextBox1
         '
-        Me.TextBox1.Location = New System.Drawing.Point(933, 150)
+        Me.TextBox1.Location = New System.Drawing.Point(473, 121)
         Me.TextBox1.Name = "TextBox1"
         Me.TextBox1.Size = New System.Drawing.Size(115, 22)
         Me.Controls.Add(Me.TextBox1)
@@ -2445,9 +2445,9 @@ Partial Class JOBBILL
         '
         'TxtIdisamt
         '
-        Me.TxtIdisamt.Location = New System.Drawing.Point(933, 121)
+        Me.TxtIdisamt.Location = New System.Drawing.Point(1255, 27)
         Me.TxtIdisamt.Name = "TxtIdisamt"
-        Me.TxtIdisamt.Size = New System.Drawing.Size(115, 22)
+        Me.TxtIdisamt.Size = New System.Drawing.Size(85, 22)
         '
         'TxtMob
         '
