@@ -1,4 +1,3 @@
-Imports System.ComponentModel
 Imports allaNia
 
 ''' <summary>Inventory > Product Info (Pquery): a product's master and rates on its code.</summary>
@@ -9,20 +8,21 @@ Public Class ProductInfoTests
         Assert.True(Srv.fbUPDAquery(m_Constring, s, "", ""), s)
     End Sub
 
+    ''' <summary>Types text into box and leaves it with Tab; True when the box keeps the focus (its check refused).</summary>
+    Private Shared Function TypeIn(box As Control, text As String) As Boolean
+        box.Select()
+        box.Text = text
+        Return Leave(box)
+    End Function
+
     <Fact>
     Public Sub A_product_s_code_shows_its_name_and_rates_and_an_empty_code_is_held()
         Ui.Run(Sub()
                    Dim m = Admin()
                    Seed()
                    Dim f = OpenFrom(Of Pquery)(m.ProductInfoToolStripMenuItem)
-                   Dim e As New CancelEventArgs()
-                   f.txtcode.Text = ""
-                   Call_(f, "txtcode_Validating", f.txtcode, e)
-                   Assert.True(e.Cancel)
-                   f.txtcode.Text = "T15Q"
-                   e = New CancelEventArgs()
-                   Call_(f, "txtcode_Validating", f.txtcode, e)
-                   Assert.False(e.Cancel)
+                   Assert.True(TypeIn(f.txtcode, ""))
+                   Assert.False(TypeIn(f.txtcode, "T15Q"))
                    Assert.Equal("T15 QUERY INK", f.LblProduct.Text.Trim())
                    Assert.Equal(24.0, Val(f.txtmrp.Text))
                    Assert.Equal(18.0, Val(f.txtbyrate.Text))
@@ -46,18 +46,15 @@ Public Class ProductInfoTests
                        Assert.True(Srv.fbUPDAquery(m_Constring, s, "", ""), s)
                    Next
                    Dim f = OpenFrom(Of Pquery)(m.ProductInfoToolStripMenuItem)
-                   f.txtcode.Text = "T15Q"
-                   Call_(f, "txtcode_Validating", f.txtcode, New CancelEventArgs())
+                   TypeIn(f.txtcode, "T15Q")
                    Dim month = MonthName(m_Date.Month) & " " & m_Date.Year
-                   f.BtnRct.PerformClick()
+                   Click(f.BtnRct)
                    Dim r = CType(f.DgvRpt.DataSource, DataTable).Select("Month = '" & month & "'").Single()
                    Assert.Equal(180.0, Val(Replace(CStr(r("Purchase")), ",", "")))
-                   f.BtnSales.PerformClick()
+                   Click(f.BtnSales)
                    r = CType(f.DgvRpt.DataSource, DataTable).Select("Month = '" & month & "'").Single()
                    Assert.Equal(72.0, Val(Replace(CStr(r("Sales")), ",", "")))
-                   ' Clicking the button takes the focus from the code box first, as the mouse does.
-                   f.BtnPrint.Focus()
-                   f.BtnPrint.PerformClick()
+                   Click(f.BtnPrint)
                    Dim l = CType(GridSource(f), DataTable)
                    Assert.Equal(3.0, CDbl(l.Select("GrnNo = 'T15S1'").Single()("Issue")))
                    Assert.Equal(7.0, CDbl(l.Rows(l.Rows.Count - 1)("Balance")))
@@ -77,9 +74,8 @@ Public Class ProductInfoTests
                        Assert.True(Srv.fbUPDAquery(m_Constring, s, "", ""), s)
                    Next
                    Dim f = OpenFrom(Of Pquery)(m.ProductInfoToolStripMenuItem)
-                   f.txtcode.Text = "T15Q"
-                   Call_(f, "txtcode_Validating", f.txtcode, New CancelEventArgs())
-                   f.BtnGp.PerformClick()
+                   TypeIn(f.txtcode, "T15Q")
+                   Click(f.BtnGp)
                    Ui.Until(Function() f.DgvRpt.Rows.Count > 0)
                    Dim r = f.DgvRpt.Rows.Cast(Of DataGridViewRow)().Where(Function(x) Not x.IsNewRow).ToList()
                    Assert.Single(r)

@@ -8,21 +8,35 @@ Public Class ProductTests
         Assert.True(Srv.fbUPDAquery(If(cons, m_Constring), sql, "QUERY_USER", "QUERY_PASSWORD"), sql)
     End Sub
 
+    ''' <summary>Types text into box and leaves it with Tab; True when the box stays the form's active
+    ''' control (its check refused; a message box shown by the check takes the window's focus under Mono).</summary>
+    Private Shared Function TypeIn(box As Control, text As String) As Boolean
+        box.Select()
+        box.Text = text
+        Return Leave(box) OrElse box.FindForm().ActiveControl Is box
+    End Function
+
+    ''' <summary>Types text into a grid cell as a user does: a click on the cell, the text in its editor, Tab.</summary>
+    Private Shared Sub TypeAt(g As DataGridView, row As Integer, col As String, text As String)
+        ClickCell(g, row, g.Columns(col).Index)
+        g.BeginEdit(True)
+        g.EditingControl.Text = text
+        Key(g.EditingControl, Keys.Tab)
+    End Sub
+
     <Fact>
     Public Sub A_company_is_saved_and_kept_while_a_product_names_it()
         Ui.Run(Sub()
                    Dim m = Ui.Login("ADMIN", "admin")
                    Try
                        Dim f = OpenFrom(Of CompanyMaster)(m.CompanyMasterToolStripMenuItem)
-                       f.TxtCode.Text = "T15CO"
-                       Assert.False(Validate(f, "TxtCode_Validating"))
+                       Assert.False(TypeIn(f.TxtCode, "T15CO"))
                        f.Txtname.Text = "T15 BRAND"
                        f.CmdSave.PerformClick()
                        Assert.Equal("T15 BRAND", Scalar("select cm_nm from commas where cm_cod = 'T15CO'"))
                        Exec("insert into promas (pm_cod, pm_nm, pm_cc) values ('T15P0', 'T15 BRANDED ITEM', 'T15CO')")
                        Ui.AnswerYes = True
-                       f.TxtCode.Text = "T15CO"
-                       Validate(f, "TxtCode_Validating")
+                       TypeIn(f.TxtCode, "T15CO")
                        f.CmdDelete.PerformClick()
                        Assert.Equal(m_MsgCannotDelete, Ui.LastMessage())
                        Assert.Equal(1, Rows("select cm_cod from commas where cm_cod = 'T15CO'").Count)
@@ -40,10 +54,8 @@ Public Class ProductTests
                    Dim m = Ui.Login("ADMIN", "admin")
                    Try
                        Dim f = OpenFrom(Of CompanyMaster)(m.CompanyMasterToolStripMenuItem)
-                       f.TxtCode.Text = ""
-                       Assert.True(Validate(f, "TxtCode_Validating"))
-                       f.TxtCode.Text = "T15CX"
-                       Validate(f, "TxtCode_Validating")
+                       Assert.True(TypeIn(f.TxtCode, ""))
+                       TypeIn(f.TxtCode, "T15CX")
                        f.Txtname.Text = " "
                        Dim before = Ui.Messages.Count
                        f.CmdSave.PerformClick()
@@ -62,8 +74,7 @@ Public Class ProductTests
                    Dim m = Ui.Login("ADMIN", "admin")
                    Try
                        Dim f = OpenFrom(Of ProductGroupMaster)(m.GroupMasterToolStripMenuItem)
-                       f.TxtCode.Text = "T15GE"
-                       Assert.False(Validate(f, "TxtCode_Validating"))
+                       Assert.False(TypeIn(f.TxtCode, "T15GE"))
                        f.Txtname.Text = "T15 GROUP"
                        f.CmdSave.PerformClick()
                        Assert.Equal("T15 GROUP", Scalar("select ge_nm from genmas where ge_cod = 'T15GE'"))
@@ -79,8 +90,7 @@ Public Class ProductTests
                    Dim m = Ui.Login("ADMIN", "admin")
                    Try
                        Dim f = OpenFrom(Of ProductGroupSubMaster)(m.SubGroupMasterToolStripMenuItem)
-                       f.TxtCode.Text = "T15SG"
-                       Assert.False(Validate(f, "TxtCode_Validating"))
+                       Assert.False(TypeIn(f.TxtCode, "T15SG"))
                        f.Txtname.Text = "T15 SUB GROUP"
                        f.CmdSave.PerformClick()
                        Assert.Equal("T15 SUB GROUP", Scalar("select sg_nm from sgroup where sg_cod = 'T15SG'"))
@@ -96,10 +106,9 @@ Public Class ProductTests
                    Dim m = Ui.Login("ADMIN", "admin")
                    Try
                        Dim f = OpenFrom(Of ProductSubCat)(m.SubCategoryMasterToolStripMenuItem)
-                       f.TxtCode.Text = "T15SC"
-                       Assert.False(Validate(f, "txtcode_Validating"))
+                       Assert.False(TypeIn(f.TxtCode, "T15SC"))
                        f.txtname.Text = "T15 SUB CATEGORY"
-                       CType(f.DgvPack.DataSource, DataTable).Rows.Add("T15SCBAR1")
+                       TypeAt(f.DgvPack, 0, "Barcode", "T15SCBAR1")
                        f.Btnsave.PerformClick()
                        Assert.Equal("T15 SUB CATEGORY", Scalar("select sc_nm from subcat where sc_cod = 'T15SC'"))
                        Assert.Equal("T15SCBAR1", Scalar("select bs_barcode from subcatbarcode join subcat on sc_id = bs_scid where sc_cod = 'T15SC'"))
@@ -115,11 +124,9 @@ Public Class ProductTests
                    Dim m = Ui.Login("ADMIN", "admin")
                    Try
                        Dim f = OpenFrom(Of PtaxMaster)(m.TaxFileToolStripMenuItem)
-                       f.txtTaxPercentage.Text = "15.5"
-                       Assert.False(Validate(f, "txtTaxPercentage_Validating"))
+                       Assert.False(TypeIn(f.txtTaxPercentage, "15.5"))
                        f.txtDesc.Text = "T15 TAX"
-                       f.txtSalesCode.Text = "C001"
-                       Validate(f, "txtsalesCode_Validating")
+                       TypeIn(f.txtSalesCode, "C001")
                        Assert.Equal("ALPHA STORES", Trim(f.lblSales.Text))
                        f.cmdSave.PerformClick()
                        Dim r = Rows("select tx_nm, tx_sacod from ptxmas where tx_per = 15.5")
@@ -143,24 +150,16 @@ Public Class ProductTests
                        Dim f = OpenFrom(Of ProctMaster)(m.ProductMasterToolStripMenuItem)
                        Dim code = Trim(f.TxtCode.Text)
                        Assert.NotEqual("", code)
-                       Assert.False(Validate(f, "txtcode_Validating"))
+                       Assert.False(Leave(f.TxtCode))
                        f.TxtName.Text = "T15 WIDGET"
-                       f.TxtCompany.Text = "T15PC"
-                       Assert.False(Validate(f, "txtcompany_Validating"))
-                       f.Txtgeneric.Text = "T15PG"
-                       Assert.False(Validate(f, "txtgeneric_Validating"))
-                       f.Txtcategory.Text = "T15PS"
-                       Assert.False(Validate(f, "txtcategory_Validating"))
-                       f.txtSalesCode.Text = "C001"
-                       f.TxtSraccod.Text = "C001"
-                       f.TxtPuaccod.Text = "S001"
-                       f.TxtPpraccod.Text = "S001"
-                       For Each v In {"txtSalesCode_Validating", "TxtSraccod_Validating", "TxtPuaccod_Validating", "TxtPpraccod_Validating"}
-                           Assert.False(Validate(f, v), v)
+                       Assert.False(TypeIn(f.TxtCompany, "T15PC"))
+                       Assert.False(TypeIn(f.Txtgeneric, "T15PG"))
+                       Assert.False(TypeIn(f.Txtcategory, "T15PS"))
+                       For Each b In {f.txtSalesCode, f.TxtSraccod, f.TxtPuaccod, f.TxtPpraccod}
+                           Assert.False(TypeIn(b, If(b Is f.txtSalesCode OrElse b Is f.TxtSraccod, "C001", "S001")), b.Name)
                        Next
                        f.Txtsrt.Text = "25.5"
-                       f.Txtbarcode.Text = "T15BAR001"
-                       Assert.False(Validate(f, "Txtbarcode_Validating"))
+                       Assert.False(TypeIn(f.Txtbarcode, "T15BAR001"))
                        f.BtnSave.PerformClick()
                        Dim r = Rows("select pm_cod, pm_nm, pm_cc, pm_ig, pm_sg, pm_srt, pm_barcode from promas where pm_barcode = 'T15BAR001'")
                        Assert.Equal(1, r.Count)
@@ -170,8 +169,7 @@ Public Class ProductTests
                        Assert.Equal("T15PG", Trim(r(0)("pm_ig")))
                        Assert.Equal("T15PS", Trim(r(0)("pm_sg")))
                        Assert.Equal(25.5, CDbl(r(0)("pm_srt")))
-                       f.TxtCode.Text = "T15BAR001"
-                       Validate(f, "txtcode_Validating")
+                       TypeIn(f.TxtCode, "T15BAR001")
                        Assert.Equal(code, Trim(f.TxtCode.Text))
                        Assert.Equal("T15 WIDGET", Trim(f.TxtName.Text))
                        Assert.Equal("T15PC", Trim(f.TxtCompany.Text))
@@ -190,10 +188,8 @@ Public Class ProductTests
                        Exec("insert into stomas (st_cod, st_pmid, st_brcod, st_qty, st_srt) select pm_cod, pm_id, 'HO', 3, 10 from promas where pm_cod = 'T15RR'")
                        Dim f = OpenFrom(Of RackNRate)(m.RateAndRackUpdateToolStripMenuItem)
                        f.BtnSclose.PerformClick()
-                       f.txtBranch.Text = "HO"
-                       Assert.False(Validate(f, "txtBranch_Validating"))
-                       f.TxtCode.Text = "T15RR"
-                       Assert.False(Validate(f, "txtcode_Validating"))
+                       Assert.False(TypeIn(f.txtBranch, "HO"))
+                       Assert.False(TypeIn(f.TxtCode, "T15RR"))
                        Assert.Equal("T15 RACKED ITEM", Trim(f.TxtName.Text))
                        f.Txtsrt.Text = "12.75"
                        f.txtrackno.Text = "T15-R7"
@@ -213,13 +209,19 @@ Public Class ProductTests
                    Dim m = Ui.Login("ADMIN", "admin")
                    Try
                        Dim f = OpenFrom(Of BarcodeForm)(m.BarcodeFormatToolStripMenuItem)
-                       f.txtcode.Text = "T15L"
-                       Validate(f, "txtcode_Validating")
-                       Dim dt = CType(f.DgBarcode.DataSource, DataTable)
-                       Assert.Equal(0, dt.Rows.Count)
-                       dt.Rows.Add("Header", "1", "[Bar Code]", "", "", "", "", "", "", "")
-                       dt.Rows.Add("Detail", "2", "[Name]", "[Rate]", "", "", "", "", "", "")
-                       f.BtnPrint.PerformClick()
+                       TypeIn(f.txtcode, "T15L")
+                       Dim g = f.DgBarcode
+                       Assert.Equal(0, CType(g.DataSource, DataTable).Rows.Count)
+                       ' Status by a double-click with its choice, Col and fields typed.
+                       For Each row In {({"1", "[Bar Code]", ""}), ({"2", "[Name]", "[Rate]"})}
+                           Dim i = CInt(row(0)) - 1
+                           f.CmbStatus.SelectedIndex = i
+                           ClickCell(g, i, 0, twice:=True)
+                           TypeAt(g, i, "Col", row(0))
+                           TypeAt(g, i, "Field1", row(1))
+                           If row(2) <> "" Then TypeAt(g, i, "Field2", row(2))
+                       Next
+                       Click(f.BtnPrint)
                        Dim r = Rows("select b_status, b_col, b_f1, b_f2 from barcodeform where b_cod = 'T15L' order by b_col")
                        Assert.Equal(2, r.Count)
                        Assert.Equal("Header", Trim(r(0)("b_status")))
@@ -361,8 +363,7 @@ Public Class ProductTests
                        Exec("insert into offermas (om_name, om_typ, om_ptyp, om_dis) values ('T15 BRAND OFFER', 1, 1, 5)", m_InvConstring)
                        Dim id = Scalar("select om_id from offermas where om_name = 'T15 BRAND OFFER'", m_InvConstring)
                        Dim f = OpenFrom(Of OfferLink)(m.OfferSettingsToolStripMenuItem)
-                       f.txtname.Text = "T15 BRAND OFFER|" & id
-                       Assert.False(Validate(f, "txtname_Validating"))
+                       Assert.False(TypeIn(f.txtname, "T15 BRAND OFFER|" & id))
                        Assert.Equal("Brand", f.LblLink.Text)
                        TypeCell(f.DgvLink, 0, "CODE", "GEN")
                        Assert.Equal("GENERAL", Trim(CStr(f.DgvLink.Rows(0).Cells("NAME").Value)))
@@ -387,11 +388,9 @@ Public Class ProductTests
                        Exec("insert into promas (pm_cod, pm_nm, pm_srt) values ('T15CI', 'T15 KIT PART', 9)")
                        Dim f = OpenFrom(Of CombopackNew)(m.ComboPackEntryToolStripMenuItem)
                        ' A product that is not a combo is refused.
-                       f.TxtCode.Text = "T15CI"
-                       Assert.True(Validate(f, "TxtCode_Validating"))
+                       Assert.True(TypeIn(f.TxtCode, "T15CI"))
                        Assert.Equal("Not a Combo Item", Ui.LastMessage())
-                       f.TxtCode.Text = "T15CK"
-                       Assert.False(Validate(f, "TxtCode_Validating"))
+                       Assert.False(TypeIn(f.TxtCode, "T15CK"))
                        Assert.Equal("T15 GIFT KIT", f.LblName.Text)
                        TypeCell(f.DgvItem, 0, "CO_PMCOD", "T15CI")
                        TypeCell(f.DgvItem, 0, "CO_QTY", "2")
@@ -420,10 +419,8 @@ Public Class ProductTests
                        Exec("insert into promas (pm_cod, pm_nm, pm_srt) values ('T15RI', 'T15 CONTRACT ITEM', 40)")
                        Dim f = OpenFrom(Of RTCont)(m.RateContractToolStripMenuItem)
                        ' A code that is not a customer is refused.
-                       f.TxtCode.Text = "S001"
-                       Assert.True(Validate(f, "TxtCode_Validating"))
-                       f.TxtCode.Text = "T15RC"
-                       Assert.False(Validate(f, "TxtCode_Validating"))
+                       Assert.True(TypeIn(f.TxtCode, "S001"))
+                       Assert.False(TypeIn(f.TxtCode, "T15RC"))
                        Assert.Equal("T15 CONTRACT CUSTOMER", f.LblName.Text)
                        f.DtpDtf.Value = New Date(2026, 11, 1)
                        f.DtpDtt.Value = New Date(2026, 11, 30)

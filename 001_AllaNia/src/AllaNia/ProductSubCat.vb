@@ -8,6 +8,8 @@ Public Class ProductSubCat
     Dim prodatafn As New ClassProcatFn
 
     Dim Bdt As New DataTable
+    ' The code whose record the screen holds.
+    Dim LoadedCode As String
     Dim Userdata As New ClassUserMas
     Dim Userdatafn As New ClassUserMasFn
     Private Sub ProductCategory_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
@@ -58,6 +60,7 @@ Public Class ProductSubCat
     ''' a fresh validation.
     ''' </summary>
     Private Sub txtcode_gotfocus(sender As Object, e As EventArgs) Handles TxtCode.GotFocus
+        LoadedCode = Nothing
         ClearAll()
     End Sub
     Sub ClearAll()
@@ -82,6 +85,8 @@ Public Class ProductSubCat
         sw = New System.IO.StringWriter
         ' This relies on ScatterSub having bound a DataTable to the grid.
         dt1 = DgvPack.DataSource
+        ' Under Mono a barcode typed into the grid's last row stays pending until its binding ends the edit.
+        BindingContext(dt1).EndCurrentEdit()
         ' DataTable.WriteXml needs a table name and throws without one.
         dt1.TableName = "Table"
 
@@ -151,6 +156,9 @@ Public Class ProductSubCat
         End If
         ' An empty code keeps the focus in the code box.
         If Len(Trim(TxtCode.Text)) = 0 Then e.Cancel = True : Exit Sub
+        ' Under Mono the end of each edit in the barcode grid validates this box again: the record
+        ' of the code already loaded is not read again over the edits.
+        If LoadedCode IsNot Nothing AndAlso LoadedCode = TxtCode.Text Then Exit Sub
 
         ' Fills Bdt and prodata. CSCEXISTS then decides between adding and editing.
         prodatafn.GetProsubCatMas(Trim(TxtCode.Text), Bdt, prodata)
@@ -173,6 +181,7 @@ Public Class ProductSubCat
             Editing = True
         End If
         ScatterSub()
+        LoadedCode = TxtCode.Text
 
 
     End Sub
