@@ -85,8 +85,6 @@ Public Class ProductSubCat
         sw = New System.IO.StringWriter
         ' This relies on ScatterSub having bound a DataTable to the grid.
         dt1 = DgvPack.DataSource
-        ' Under Mono a barcode typed into the grid's last row stays pending until its binding ends the edit.
-        BindingContext(dt1).EndCurrentEdit()
         ' DataTable.WriteXml needs a table name and throws without one.
         dt1.TableName = "Table"
 
@@ -113,6 +111,8 @@ Public Class ProductSubCat
         For Each rw As DataRow In Bdt.Rows
             tmpdt.Rows.Add(RnullS(rw.Item("BS_Barcode")))
         Next
+        ' Under Mono the grid's own new row loses what is typed into it, so the table keeps a blank last row instead.
+        tmpdt.Rows.Add() : tmpdt.DefaultView.AllowNew = False
         DgvPack.DataSource = tmpdt
 
 
@@ -277,6 +277,11 @@ Public Class ProductSubCat
 
     Private Sub DgvPack_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles DgvPack.CellContentClick
 
+    End Sub
+
+    ''' <summary>Typing into the blank last row gives the grid the next blank row.</summary>
+    Private Sub DgvPack_CellBeginEdit(ByVal sender As Object, ByVal e As DataGridViewCellCancelEventArgs) Handles DgvPack.CellBeginEdit
+        If e.RowIndex = DgvPack.Rows.Count - 1 Then CType(DgvPack.DataSource, DataTable).Rows.Add()
     End Sub
 
     Private Sub DgvPack_KeyDown(sender As Object, e As KeyEventArgs) Handles DgvPack.KeyDown
