@@ -18,8 +18,9 @@ Public Class PurchaseJobTests
     ''' soap at rate 8 through its DataLoader.</summary>
     Private Shared Function GrnOf(m As Mainform, billno As String, qty As Integer) As Purchase
         Dim f = OpenFrom(Of Purchase)(m.GRNEntryToolStripMenuItem)
+        f.txtSupCode.Select()
         f.txtSupCode.Text = "PS2SUP"
-        Validate(f, "txtSupCode_Validating")
+        Leave(f.txtSupCode)
         f.txtBillNo.Text = billno
         Dim t As New System.Windows.Forms.Timer With {.Interval = 200}
         AddHandler t.Tick, Sub()
@@ -67,8 +68,9 @@ Public Class PurchaseJobTests
                    f.Btnsave.PerformClick()
                    Assert.Equal(bill, Scalar("select trh_rn from trcthead where trh_vn = " & vn))
                    Assert.Equal(CStr(vn + 1), f.txtVouNo.Text)
+                   f.txtVouNo.Select()
                    f.txtVouNo.Text = CStr(vn)
-                   Validate(f, "txtVouNo_Validating")
+                   Leave(f.txtVouNo)
                    Assert.Equal("PS2SUP", f.txtSupCode.Text)
                    Assert.Equal(bill, f.txtBillNo.Text)
                    Assert.Equal("PS2P1", f.KtFlex1.get_TextMatrix(1, 1))
@@ -121,14 +123,15 @@ Public Class PurchaseJobTests
             Assert.True(Srv.fbUPDAquery(m_Constring, s, "", ""), s)
         Next
         Dim f = OpenFrom(Of PurchaseReturn)(m.PurchaseReturnToolStripMenuItem)
+        f.txtSupCode.Select()
         f.txtSupCode.Text = "PS2SUP"
-        Validate(f, "txtSupCode_Validating")
+        Leave(f.txtSupCode)
         Cell(f.KtFlex1, 1, 1, "PS2P2")
         Assert.StartsWith("PS2 SHAMPOO", f.KtFlex1.get_TextMatrix(1, 2))
         Cell(f.KtFlex1, 1, 3, CStr(qty))
         If pick Then
             f.DgStock.CurrentCell = f.DgStock.Rows(0).Cells("ST_BN")
-            Call_(f, "DgStock_KeyDown", f.DgStock, New KeyEventArgs(Keys.Return))
+            Key(f.DgStock, Keys.Return)
         End If
         Return f
     End Function
@@ -192,7 +195,11 @@ Public Class PurchaseJobTests
                    Assert.Equal(40.0, Val(f.LblNet.Text))
                    f.BtnPrint.PerformClick()
                    Dim sup = f.ListCom.Items.Cast(Of ListViewItem)().First(Function(i) i.SubItems(1).Text = "PS2SUP")
-                   sup.Checked = True
+                   ' Ticked with the space bar on the supplier's line.
+                   f.ListCom.Focus()
+                   sup.Selected = True
+                   sup.Focused = True
+                   Key(f.ListCom, Keys.Space)
                    Dim made = CInt(Scalar("select count(*) from rfphead where rh_sucod = 'PS2SUP'"))
                    Ui.AnswerYes = True
                    Try
@@ -244,15 +251,20 @@ Public Class PurchaseJobTests
         Next
     End Sub
 
-    ''' <summary>Opens Branch Request through its menu handler, as Mainform has it.</summary>
+    ''' <summary>Opens Branch Request as Mainform's BranchRequestToolStripMenuItem_Click does (no menu
+    ''' item that Mainform shows is joined to that handler).</summary>
     Private Shared Function Request(m As Mainform) As DownloadOrder
-        Handler(m, "BranchRequestToolStripMenuItem_Click", m, EventArgs.Empty)
-        Ui.Until(Function() Ui.Open(Of DownloadOrder)() IsNot Nothing)
-        Return Ui.Open(Of DownloadOrder)()
+        Dim f As New DownloadOrder With {.MdiParent = m}
+        f.Show()
+        Application.DoEvents()
+        Return f
     End Function
 
-    Private Shared Sub Pick(g As DataGridView, no As String)
-        g.CurrentCell = g.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("OrderNo").Value) = no).Cells("OrderNo")
+    ''' <summary>Clicks (twice: double-clicks) the order no in the pending list.</summary>
+    Private Shared Sub Pick(g As DataGridView, no As String, Optional twice As Boolean = False)
+        Dim r = g.Rows.Cast(Of DataGridViewRow)().First(Function(x) CStr(x.Cells("OrderNo").Value) = no)
+        g.CurrentCell = r.Cells("OrderNo")
+        ClickCell(g, r.Index, g.Columns("OrderNo").Index, twice)
     End Sub
 
     <Fact>
@@ -264,12 +276,11 @@ Public Class PurchaseJobTests
                    Dim r = CType(f.DgvPend.DataSource, DataTable).Select("OrderNo = 'PS2-ORD'").Single()
                    Assert.Equal("06/11/2026", CStr(r("Date")))
                    Assert.Equal(Scalar("select br_nm from brmas where br_cod = 'HO'"), CStr(r("Branch")))
-                   Pick(f.DgvPend, "PS2-ORD")
-                   Handler(f, "DgvPend_CellDoubleClick", f.DgvPend, Nothing)
+                   Pick(f.DgvPend, "PS2-ORD", True)
                    Dim line = CType(f.DgvItem.DataSource, DataTable).Rows.Cast(Of DataRow)().Single()
                    Assert.Equal("PS2 SOAP", CStr(line("PM_NM")))
                    Assert.Equal("2", CStr(line("CO_AQTY")))
-                   line("CO_AQTY") = "5"
+                   TypeCell(f.DgvItem, 0, "CO_AQTY", "5")
                    Ui.AnswerYes = True
                    Try
                        f.BtnSave.PerformClick()
@@ -293,7 +304,7 @@ Public Class PurchaseJobTests
                    Pick(f.DgvPend, "PS2-DEL")
                    Ui.AnswerYes = True
                    Try
-                       Handler(f, "DgvPend_KeyDown", f.DgvPend, New KeyEventArgs(Keys.Delete))
+                       Key(f.DgvPend, Keys.Delete)
                    Finally
                        Ui.AnswerYes = False
                    End Try
@@ -312,8 +323,7 @@ Public Class PurchaseJobTests
                    m.BillingToolStripMenuItem.PerformClick()
                    Dim b = m.MdiChildren.OfType(Of Billing)().Last()
                    b.CmdCust.PerformClick()
-                   Pick(b.DgvPend, "PS2-BIL")
-                   Handler(b, "DgvPend_CellDoubleClick", b.DgvPend, Nothing)
+                   Pick(b.DgvPend, "PS2-BIL", True)
                    Assert.Equal("PS2P1", b.KtFlex1.TextMatrix(1, 1))
                    Assert.Equal("2", b.KtFlex1.TextMatrix(1, 3))
                    Assert.Equal("PS2-BIL", b.txtorderno.Text)
@@ -345,11 +355,13 @@ Public Class PurchaseJobTests
                    Next
                    Dim f = OpenFrom(Of Indent)(m.BranchIndentToolStripMenuItem)
                    ' The indent is opened from the pending list.
-                   f.DgvPend.CurrentCell = f.DgvPend.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("VouNo").Value) = "9401").Cells("VouNo")
-                   Handler(f, "DgvPend_CellDoubleClick", f.DgvPend, Nothing)
+                   Dim p = f.DgvPend.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("VouNo").Value) = "9401")
+                   f.DgvPend.CurrentCell = p.Cells("VouNo")
+                   ClickCell(f.DgvPend, p.Index, f.DgvPend.Columns("VouNo").Index, twice:=True)
                    f.cmbList.SelectedIndex = 1
+                   f.TxtCode.Select()
                    f.TxtCode.Text = "PS2SUP"
-                   Validate(f, "TxtCode_Validating")
+                   Leave(f.TxtCode)
                    ' The mail folder beside the program, where the indent is exported for mailing, and the
                    ' account the program sends from (Module1's m_Gmailac), as an installation has them.
                    IO.Directory.CreateDirectory(IO.Path.Combine(Application.StartupPath, "mail"))
@@ -391,8 +403,9 @@ Public Class PurchaseJobTests
                    Dim lvn = Scalar("select rh_levn from rcthead where rh_grn = '" & grn & "' and rh_brcod = 'HO'")
                    Dim f = OpenFrom(Of GRNCancel)(m.GrnCancel)
                    f.txtBranch.Text = "HO"
+                   f.TxtGrn.Select()
                    f.TxtGrn.Text = grn
-                   Validate(f, "TxtGrn_Validating")
+                   Leave(f.TxtGrn)
                    Assert.Equal("PS2 SUPPLIER", f.LblSupplier.Text)
                    Ui.AnswerYes = True
                    Try
@@ -404,8 +417,12 @@ Public Class PurchaseJobTests
                    Assert.Equal("0", Scalar("select st_qty from stomas where st_cod = 'PS2P1' and st_vn = '" & grn & "' and st_brcod = 'HO'"))
                    Assert.Equal("0", Scalar("select count(*) from ledger where le_vtyp = '04' and le_vn = " & lvn))
                    ' A cancelled GRN is no longer found.
+                   f.TxtGrn.Select()
                    f.TxtGrn.Text = grn
-                   Assert.True(Validate(f, "TxtGrn_Validating"))
+                   ' The refused box stays the form's active control (the window itself lost the X focus to
+                   ' the message box before, so Leave's Focused can't tell).
+                   Leave(f.TxtGrn)
+                   Assert.Same(f.TxtGrn, f.ActiveControl)
                    Assert.Equal("Invalid Grn No.", Ui.LastMessage())
                    f.Close()
                End Sub)
@@ -461,8 +478,9 @@ Public Class PurchaseJobTests
                    Next
                    Dim f = OpenFrom(Of PackChange)(m.PackChangeToolStripMenuItem)
                    f.txtBranch.Text = "HO"
+                   f.TxtPc.Select()
                    f.TxtPc.Text = "PS2P5"
-                   Validate(f, "TxtPc_Validating")
+                   Leave(f.TxtPc)
                    Assert.Equal("PS2 SOAP BAR", f.LblProduct.Text)
                    f.TxtNewPack.Text = "12"
                    f.ChkRate.Checked = True
@@ -480,6 +498,13 @@ Public Class PurchaseJobTests
                End Sub)
     End Sub
 
+    ''' <summary>Ticks the row's Sel box with a click on the box (the middle of its cell).</summary>
+    Private Shared Sub Tick(r As DataGridViewRow)
+        r.DataGridView.CurrentCell = r.Cells("Sel")
+        Dim c = r.DataGridView.GetCellDisplayRectangle(r.DataGridView.Columns("Sel").Index, r.Index, False)
+        Click(r.DataGridView, c.X + c.Width \ 2, c.Y + c.Height \ 2)
+    End Sub
+
     <Fact>
     Public Sub A_minus_batch_is_made_up_from_the_products_batches_in_stock()
         Ui.Run(Sub()
@@ -492,17 +517,18 @@ Public Class PurchaseJobTests
                        Assert.True(Srv.fbUPDAquery(m_Constring, s, "", ""), s)
                    Next
                    Dim f = OpenFrom(Of Minus)(m.MinusAdjustmentToolStripMenuItem)
+                   f.txtBranch.Select()
                    f.txtBranch.Text = "HO"
-                   Validate(f, "txtBranch_Validating")
+                   Leave(f.txtBranch)
                    Dim row = f.DgvMinus.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells("Code").Value) = "PS2P6")
                    Assert.Equal(-3.0, CDbl(row.Cells("Qty").Value))
                    Assert.Equal(5.0, CDbl(row.Cells("Stock").Value))
-                   row.Cells("Sel").Value = True
+                   Tick(row)
                    ' A minus batch with no stock to take from is not adjusted, nor counted.
-                   f.DgvMinus.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells("Code").Value) = "PS2P7").Cells("Sel").Value = True
+                   Tick(f.DgvMinus.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells("Code").Value) = "PS2P7"))
                    Ui.AnswerYes = True
                    Try
-                       f.BtnAdjust.PerformClick()
+                       Click(f.BtnAdjust)
                    Finally
                        Ui.AnswerYes = False
                    End Try
@@ -532,10 +558,10 @@ Public Class PurchaseJobTests
                    f.BtnOk.PerformClick()
                    Dim row = f.DgvGrn.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells("BillNo").Value) = "PS2-TRK")
                    Assert.Equal("PS2 SUPPLIER", CStr(row.Cells("Supplier").Value))
-                   row.Cells("Sel").Value = True
+                   Tick(row)
                    Ui.AnswerYes = True
                    Try
-                       f.BtnVerify.PerformClick()
+                       Click(f.BtnVerify)
                    Finally
                        Ui.AnswerYes = False
                    End Try
@@ -555,8 +581,9 @@ Public Class PurchaseJobTests
                        Assert.True(Srv.fbUPDAquery(m_Constring, s, "", ""), s)
                    Next
                    Dim f = OpenFrom(Of GlobalStock)(m.FirmwiseStock)
+                   f.TxtPc.Select()
                    f.TxtPc.Text = "PS2P7"
-                   Validate(f, "TxtPc_Validating")
+                   Leave(f.TxtPc)
                    f.BtnOk.PerformClick()
                    Dim t = CType(f.DgvStock.DataSource, DataTable)
                    Dim r = t.Select("BranchCode = 'HO'").Single()
@@ -647,11 +674,10 @@ Public Class PurchaseJobTests
                    Dim f = OpenFrom(Of Purchase)(m.GRNEntryToolStripMenuItem)
                    For Each b In {New KeyValuePair(Of TextBox, String)(f.txtSupCode, "PS2SUP"), New KeyValuePair(Of TextBox, String)(f.txtBillNo, "PS2-L" & (Date.Now.Ticks Mod 100000000)),
                                   New KeyValuePair(Of TextBox, String)(f.TxtOrdno, "9701")}
-                       ' Typed and left as Tab leaves it.
+                       ' Typed and left with Tab.
                        b.Key.Focus()
                        b.Key.Text = b.Value
-                       f.SelectNextControl(b.Key, True, True, True, True)
-                       Application.DoEvents()
+                       Leave(b.Key)
                    Next
                    f.BtnReorder.PerformClick()
                    f.BtnToFlex2.PerformClick()
@@ -690,7 +716,7 @@ Public Class PurchaseJobTests
                    Dim pend = CType(f.DgvPend.DataSource, DataTable)
                    Dim i = pend.Rows.IndexOf(pend.Select("BillNo = '" & no & "'").Single())
                    f.DgvPend.CurrentCell = f.DgvPend.Rows(i).Cells("BillNo")
-                   Handler(f, "DgvPend_CellDoubleClick", f.DgvPend, New DataGridViewCellEventArgs(0, i))
+                   ClickCell(f.DgvPend, i, f.DgvPend.Columns("BillNo").Index, twice:=True)
                    Assert.Equal("PS2P1", f.KtFlex1.get_TextMatrix(1, 1))
                    Assert.Equal(4.0, Val(f.KtFlex1.get_TextMatrix(1, 4)))
                    Assert.Equal("PS2SUP", f.txtSupCode.Text)
@@ -720,8 +746,9 @@ Public Class PurchaseJobTests
                    Next
                    Try
                        Dim f = OpenFrom(Of GlobalStock)(m.FirmwiseStock)
+                       f.TxtPc.Select()
                        f.TxtPc.Text = "PS2P9"
-                       Validate(f, "TxtPc_Validating")
+                       Leave(f.TxtPc)
                        f.BtnOk.PerformClick()
                        ' The linked firm is this one again, so its stock is counted twice.
                        Assert.Equal(8.0, Val(f.LblTotal.Text))

@@ -100,8 +100,9 @@ Public Class PurchaseReportTests
                        "insert into promas (pm_cod, pm_nm, pm_un, pm_prt, pm_srt, pm_mrp, pm_puaccod) select 'PR2P0', 'PR2 BROOM', 1, 8, 10, 12, 'PR2PUR' where not exists (select 1 from promas where pm_cod = 'PR2P0')")
                    ' A GRN posted through GRN Entry, its line loaded through its DataLoader.
                    Dim g = OpenFrom(Of Purchase)(m.GRNEntryToolStripMenuItem)
+                   g.txtSupCode.Select()
                    g.txtSupCode.Text = "PR2GSUP"
-                   Validate(g, "txtSupCode_Validating")
+                   Leave(g.txtSupCode)
                    g.txtBillNo.Text = "PR2-" & (Date.Now.Ticks Mod 100000000)
                    Dim tm As New System.Windows.Forms.Timer With {.Interval = 200}
                    AddHandler tm.Tick, Sub()
@@ -135,7 +136,7 @@ Public Class PurchaseReportTests
                    Assert.Equal("PR2 GRN SUPPLIER", CStr(r(0)("s_sunm")))
                    Assert.Equal(40.0, CDbl(r(0)("s_net")))
                    f.RptView.CurrentCell = f.RptView.Rows(t.Rows.IndexOf(r(0))).Cells("s_grno")
-                   T2.Call_(f, "Load_ItemDetails")
+                   Key(f.RptView, Keys.Enter)
                    Dim d2 = CType(f.DgvItem.DataSource, DataTable)
                    Assert.Equal(1, d2.Rows.Count)
                    Assert.Equal("PR2P0", CStr(d2.Rows(0)("s_code")))
@@ -168,7 +169,7 @@ Public Class PurchaseReportTests
                    Assert.Equal("BETA SUPPLIERS", CStr(r(0)("s_sunm")))
                    Assert.Equal(56.0, CDbl(r(0)("s_net")))
                    f.RptView.CurrentCell = f.RptView.Rows(t.Rows.IndexOf(r(0))).Cells("s_grno")
-                   T2.Call_(f, "Load_ItemDetails")
+                   Key(f.RptView, Keys.Enter)
                    Dim d = CType(f.DgvItem.DataSource, DataTable)
                    Assert.Equal("RETURN OIL", CStr(d.Rows(0)("s_pmnm")))
                    Assert.Equal(5.0, CDbl(d.Rows(0)("s_qty")))
