@@ -81,11 +81,12 @@ Public Module Screens
     End Sub
 
     ''' <summary>Leaves box as a user does, with Tab (the box takes the focus first): the form
-    ''' validates it on the focus change. True when the box keeps the focus (its check refused it).</summary>
+    ''' validates it on the focus change. True when the box keeps the focus (its check refused it); the
+    ''' form's active control tells it too, since the window itself may have lost the X focus to a message box.</summary>
     Public Function Leave(box As Control) As Boolean
         If Not box.Focused Then box.Select()
         Key(box, Keys.Tab)
-        Return box.Focused
+        Return box.Focused OrElse box.FindForm()?.ActiveControl Is box
     End Function
 
     ''' <summary>A left click (two when twice) at (x, y) of c as the window receives it from the
