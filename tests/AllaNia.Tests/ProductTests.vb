@@ -8,12 +8,11 @@ Public Class ProductTests
         Assert.True(Srv.fbUPDAquery(If(cons, m_Constring), sql, "QUERY_USER", "QUERY_PASSWORD"), sql)
     End Sub
 
-    ''' <summary>Types text into box and leaves it with Tab; True when the box stays the form's active
-    ''' control (its check refused; a message box shown by the check takes the window's focus under Mono).</summary>
+    ''' <summary>Types text into box and leaves it with Tab; True when the box keeps the focus (its check refused).</summary>
     Private Shared Function TypeIn(box As Control, text As String) As Boolean
         box.Select()
         box.Text = text
-        Return Leave(box) OrElse box.FindForm().ActiveControl Is box
+        Return Leave(box)
     End Function
 
     ''' <summary>Types text into a grid cell as a user does: a click on the cell, the text in its editor, Tab.</summary>
