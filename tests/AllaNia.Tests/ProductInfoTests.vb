@@ -68,7 +68,9 @@ Public Class ProductInfoTests
                    Dim m = Admin()
                    Seed()
                    Dim Srv As New DBService.DBService With {.Url = m_URL}
+                   ' The other test's stock, GRN and bill of T15Q go with its bill lines, so that no stock is left that its movements don't explain.
                    For Each s In {"delete from saldet where sd_pc = 'T15Q'", "delete from salhead where sh_no in ('T15G1', 'T15G2')",
+                                  "delete from stomas where st_cod = 'T15Q'", "delete from rctdet where rd_pc = 'T15Q'",
                                   "insert into salhead (sh_no, sh_dt, sh_brcod, sh_amt, sh_flg) values ('T15G1', '2026-08-03', 'HO', 48, ''), ('T15G2', '2026-08-04', 'HO', 24, 'C')",
                                   "insert into saldet (sd_shid, sd_brcod, sd_no, sd_dt, sd_pc, sd_qty, sd_bun, sd_un, sd_amt, sd_lcost) select sh_id, 'HO', sh_no, sh_dt, 'T15Q', sh_amt / 24, 1, 1, sh_amt, 18 from salhead where sh_no in ('T15G1', 'T15G2')"}
                        Assert.True(Srv.fbUPDAquery(m_Constring, s, "", ""), s)
