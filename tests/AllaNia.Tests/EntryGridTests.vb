@@ -7,7 +7,7 @@ Public Class EntryGridTests
         Ui.Run(Sub()
                    Dim m = Admin()
                    Dim f = OpenFrom(Of Journalvoucher)(m.Journal_Voucher)
-                   Call_(f, "Txtvou_GotFocus", f.Txtvou, EventArgs.Empty)
+                   f.Txtvou.Select()
                    Cell(f.KtFlex1, 1, 1, "BANK1")
                    Cell(f.KtFlex1, 1, 4, "75")
                    Cell(f.KtFlex1, 2, 1, "CASH")

@@ -1,4 +1,3 @@
-Imports System.ComponentModel
 Imports allaNia
 
 ''' <summary>The voucher screens that VoucherTests leaves out: each entered through its own screen
@@ -24,7 +23,7 @@ Public Class VoucherJobTests
                    Dim m = Admin()
                    Dim f = OpenFrom(Of Paymentvoucher)(m.Payment_Voucher)
                    Assert.Equal("CASH", f.TxtCode.Text.Trim())
-                   Call_(f, "Txtvou_GotFocus", f.Txtvou, EventArgs.Empty)
+                   f.Txtvou.Select()
                    Dim vn = Val(f.Txtvou.Text)
                    Cell(f.KtFlex1, 1, 1, "S001")
                    Assert.StartsWith("BETA SUPPLIERS", f.KtFlex1.get_TextMatrix(1, 2))
@@ -55,10 +54,12 @@ Public Class VoucherJobTests
         Ui.Run(Sub()
                    Dim m = Admin()
                    Dim f = OpenFrom(Of Paymentvoucher)(m.Payment_Voucher)
+                   f.TxtCode.Select()
                    f.TxtCode.Text = "S001"
-                   Assert.True(Validate(f, "TxtCode_Validating", f.TxtCode))
+                   Assert.True(Leave(f.TxtCode))
+                   f.TxtCode.Select()
                    f.TxtCode.Text = "BANK1"
-                   Assert.False(Validate(f, "TxtCode_Validating", f.TxtCode))
+                   Assert.False(Leave(f.TxtCode))
                    Assert.Equal("CITY BANK", f.LblCabank.Text.Trim())
                    f.Close()
                End Sub)
@@ -94,9 +95,9 @@ Public Class VoucherJobTests
                    Ui.Until(Function() Ui.Open(Of Contravou)() IsNot Nothing AndAlso Ui.Open(Of Contravou)().Visible)
                    Dim c = Ui.Open(Of Contravou)()
                    ' The number box sends itself a TAB to load the voucher; under Xvfb the key may not
-                   ' arrive, so focus moves on as the TAB would move it.
+                   ' arrive, so the user presses it.
                    Ui.Until(Function() Val(c.Txtvou.Text) = vn, 10)
-                   If c.Txtvou.Focused Then c.SelectNextControl(c.Txtvou, True, True, True, True)
+                   If c.Txtvou.Focused Then Leave(c.Txtvou)
                    Ui.Until(Function() c.KtFlex1.get_TextMatrix(1, 1) = "CASH", 10)
                    Assert.Equal(vn, Val(c.Txtvou.Text))
                    Assert.Equal("V2CB", c.TxtCode.Text.Trim())
@@ -116,7 +117,7 @@ Public Class VoucherJobTests
                    Dim m = Admin()
                    Account("V2SA", "V2 SALES", "SA")
                    Dim f = OpenFrom(Of Salesvoucher)(m.Sales_Voucher)
-                   Call_(f, "Txtvou_GotFocus", f.Txtvou, EventArgs.Empty)
+                   f.Txtvou.Select()
                    Dim vn = Val(f.Txtvou.Text)
                    Cell(f.KtFlex1, 1, 1, "C001")
                    Cell(f.KtFlex1, 1, 5, "510")
@@ -137,7 +138,7 @@ Public Class VoucherJobTests
                    Dim m = Admin()
                    Account("V2SA", "V2 SALES", "SA")
                    Dim f = OpenFrom(Of SalesReturnvoucher)(m.Sales_Return)
-                   Call_(f, "Txtvou_GotFocus", f.Txtvou, EventArgs.Empty)
+                   f.Txtvou.Select()
                    Dim vn = Val(f.Txtvou.Text)
                    Cell(f.KtFlex1, 1, 1, "V2SA")
                    Cell(f.KtFlex1, 1, 5, "120")
@@ -158,10 +159,11 @@ Public Class VoucherJobTests
                    Dim m = Admin()
                    Account("V2PU", "V2 PURCHASES", "PU")
                    Dim f = OpenFrom(Of Purchasevoucher)(m.Purchase_Voucher)
-                   Call_(f, "Txtvou_GotFocus", f.Txtvou, EventArgs.Empty)
+                   f.Txtvou.Select()
                    Dim vn = Val(f.Txtvou.Text)
+                   f.TxtCode.Select()
                    f.TxtCode.Text = "S001"
-                   Assert.False(Validate(f, "TxtCode_Validating", f.TxtCode))
+                   Assert.False(Leave(f.TxtCode))
                    f.TxtRem.Text = "PB-17"
                    Cell(f.KtFlex1, 1, 1, "V2PU")
                    Cell(f.KtFlex1, 1, 5, "640")
@@ -186,10 +188,11 @@ Public Class VoucherJobTests
                    Dim m = Admin()
                    Account("V2PU", "V2 PURCHASES", "PU")
                    Dim f = OpenFrom(Of PurchaseReturnvoucher)(m.Purchase_Return)
-                   Call_(f, "Txtvou_GotFocus", f.Txtvou, EventArgs.Empty)
+                   f.Txtvou.Select()
                    Dim vn = Val(f.Txtvou.Text)
+                   f.TxtCode.Select()
                    f.TxtCode.Text = "S001"
-                   Assert.False(Validate(f, "TxtCode_Validating", f.TxtCode))
+                   Assert.False(Leave(f.TxtCode))
                    Cell(f.KtFlex1, 1, 1, "V2PU")
                    Cell(f.KtFlex1, 1, 5, "90")
                    f.CmdSave.PerformClick()
@@ -201,14 +204,13 @@ Public Class VoucherJobTests
                End Sub)
     End Sub
 
-    ''' <summary>A line of a branchwise grid screen's table (its SpDt), as typed.</summary>
-    Private Shared Sub GridLine(f As Form, code As String, ref As String, col As String, amount As Double)
-        Dim t = CType(Field(f, "SpDt"), DataTable)
-        Dim r = t.NewRow()
-        r("Sn") = t.Rows.Count + 1 : r("AcCode") = code : r("Branch") = "HO" : r("RefNo") = ref : r(col) = amount
-        r("Acid") = CDbl(Q("select ac_id from acmas where ac_cod='" & code & "'").Rows(0)(0))
-        r("Brid") = CDbl(Q("select br_id from brmas where br_cod='HO'").Rows(0)(0))
-        t.Rows.Add(r)
+    ''' <summary>A line typed into a branchwise screen's grid: the account, its branch, its amount, each with Enter.</summary>
+    Private Shared Sub GridLine(grid As DevExpress.XtraGrid.GridControl, code As String, col As String, amount As String)
+        Dim g = Inner(grid)
+        Dim r = g.RowCount - 1
+        Type(g, r, "AcCode", code)
+        Type(g, r, "Branch", "HO")
+        Type(g, r, col, amount)
     End Sub
 
     <Fact>
@@ -217,12 +219,13 @@ Public Class VoucherJobTests
                    Dim m = Admin()
                    Dim f = OpenFrom(Of BRRctvouAdvXgrid)(m.ReceiptVocuherAdvanced)
                    Assert.True(f.CmdSave.Enabled)
+                   f.TxtCode.Select()
                    f.TxtCode.Text = "CASH"
-                   Call_(f, "TxtCode_Validating", f.TxtCode, New CancelEventArgs())
-                   Call_(f, "Txtvou_GotFocus", f.Txtvou, EventArgs.Empty)
+                   Leave(f.TxtCode)
+                   f.Txtvou.Select()
                    Dim vn = Val(f.Txtvou.Text)
                    f.TxtBc.Text = "HO"
-                   GridLine(f, "C001", "V2A1", "CrAmount", 415)
+                   GridLine(f.GridControl2, "C001", "CrAmount", "415")
                    f.CmdSave.PerformClick()
                    Dim t = Lines("50", vn)
                    Assert.Equal(2, t.Rows.Count)
@@ -238,12 +241,13 @@ Public Class VoucherJobTests
                    Dim m = Admin()
                    Dim f = OpenFrom(Of BRPayvouAdvXgrid)(m.PaymentvoucherADV)
                    Assert.True(f.CmdSave.Enabled)
+                   f.TxtCode.Select()
                    f.TxtCode.Text = "BANK1"
-                   Call_(f, "TxtCode_Validating", f.TxtCode, New CancelEventArgs())
-                   Call_(f, "Txtvou_GotFocus", f.Txtvou, EventArgs.Empty)
+                   Leave(f.TxtCode)
+                   f.Txtvou.Select()
                    Dim vn = Val(f.Txtvou.Text)
                    f.TxtBc.Text = "HO"
-                   GridLine(f, "S001", "V2A2", "DrAmount", 235)
+                   GridLine(f.GridControl2, "S001", "DrAmount", "235")
                    f.CmdSave.PerformClick()
                    Dim t = Lines("55", vn)
                    Assert.Equal(2, t.Rows.Count)
@@ -281,7 +285,9 @@ Public Class VoucherJobTests
         f.BtnOk.PerformClick()
         Dim h = Enumerable.Range(0, f.GridView1.DataRowCount).Last(Function(i) Convert.ToString(f.GridView1.GetRowCellValue(i, "s_vtyp")) = vtyp)
         f.GridView1.FocusedRowHandle = h
-        Call_(f, "GridView1_KeyDown", f.GridView1, New KeyEventArgs(Keys.Enter))
+        Dim g = Inner(f.GridControl1)
+        g.Focus()
+        Key(g, Keys.Enter)
     End Sub
 
     <Fact>
@@ -330,9 +336,9 @@ Public Class VoucherJobTests
                    Account("V2SA", "V2 SALES", "SA")
                    Account("V2SB", "V2 SALES 2", "SA")
                    Dim f = OpenFrom(Of CRNote)(m.Crnote)
-                   Call_(f, "TxtVou_GotFocus", f.TxtVou, EventArgs.Empty)
+                   f.TxtVou.Select()
                    Dim vn = Val(f.TxtVou.Text)
-                   Call_(f, "TxtVou_Validating", f.TxtVou, New CancelEventArgs())
+                   Leave(f.TxtVou)
                    f.txtcode.Text = "C001"
                    f.txtBc.Text = "HO"
                    NoteLines(f.DgvVehicle, "V2SA", 75, "V2SB", 25)
@@ -353,9 +359,9 @@ Public Class VoucherJobTests
                    Account("V2PU", "V2 PURCHASES", "PU")
                    Account("V2PV", "V2 PURCHASES 2", "PU")
                    Dim f = OpenFrom(Of DRNote)(m.DrNote)
-                   Call_(f, "TxtVou_GotFocus", f.TxtVou, EventArgs.Empty)
+                   f.TxtVou.Select()
                    Dim vn = Val(f.TxtVou.Text)
-                   Call_(f, "TxtVou_Validating", f.TxtVou, New CancelEventArgs())
+                   Leave(f.TxtVou)
                    f.txtcode.Text = "S001"
                    f.txtBc.Text = "HO"
                    NoteLines(f.DgvVehicle, "V2PU", 65, "V2PV", 15)
@@ -422,7 +428,7 @@ Public Class PdcOutTests
     ''' <summary>Issues a cheque to S001 through the PDC Out screen; returns its voucher number.</summary>
     Private Shared Function Issue(m As Mainform, chq As String, amount As Double) As Double
         Dim f = OpenFrom(Of PDCOUT)(m.pdcout)
-        Call_(f, "Txtvou_GotFocus", f.Txtvou, EventArgs.Empty)
+        f.Txtvou.Select()
         Dim vn = Val(f.Txtvou.Text)
         f.TxtCode.Text = "V2OP"
         Cell(f.KtFlex1, 1, 1, "S001")
@@ -479,8 +485,9 @@ Public Class PdcOutTests
                    Issue(m, chq, 185)
                    Dim f = OpenFrom(Of PDCReal)(m.PDCRealisationToolStripMenuItem)
                    f.OptOut.Checked = True
+                   f.TxtBank.Select()
                    f.TxtBank.Text = "V2OB"
-                   Call_(f, "TxtBank_Validating", f.TxtBank, New CancelEventArgs())
+                   Leave(f.TxtBank)
                    f.TxtBc.Text = "HO"
                    f.MskDtf.Value = New Date(2026, 4, 1)
                    f.MskDtt.Value = New Date(2027, 3, 31)
@@ -488,9 +495,13 @@ Public Class PdcOutTests
                    Dim t = CType(f.DgvPdc.DataSource, DataTable)
                    Dim r = t.Rows.Cast(Of DataRow)().SingleOrDefault(Function(x) x("LE_RN").ToString() = chq)
                    Assert.True(r IsNot Nothing, Dump(t))
-                   r("Sel") = True
+                   Dim gr = f.DgvPdc.Rows.Cast(Of DataGridViewRow)().First(Function(x) CType(x.DataBoundItem, DataRowView).Row Is r)
+                   f.DgvPdc.FirstDisplayedScrollingRowIndex = gr.Index
+                   ' A click on the row's box ticks it; a click on Save takes the focus from the grid, which commits the tick.
+                   Dim rc = f.DgvPdc.GetCellDisplayRectangle(f.DgvPdc.Columns("Sel").Index, gr.Index, False)
+                   Click(f.DgvPdc, rc.X + rc.Width \ 2, rc.Y + rc.Height \ 2)
                    f.dtpdt.Value = m_Date
-                   f.CmdSave.PerformClick()
+                   Click(f.CmdSave)
                    Dim pr = Q("select le_cod, le_tc, le_amt from ledger where le_vtyp='PR' and le_vn=(select le_vn from ledger where le_vtyp='PR' and le_rn='" & chq & "' limit 1) order by le_sn")
                    Assert.Equal(2, pr.Rows.Count)
                    Assert.Equal("V2OB", pr.Rows(0)("le_cod").ToString())
@@ -546,10 +557,12 @@ Public Class UnAdjRctTests
         Ui.Run(Sub()
                    Dim m = Admin()
                    Dim f = OpenFrom(Of UnAdjRct)(m.UnadjustedReceiptToolStripMenuItem)
+                   f.TxtCode.Select()
                    f.TxtCode.Text = "V2NOSUCH"
-                   Assert.True(Validate(f, "TxtCode_Validating", f.TxtCode))
+                   Assert.True(Leave(f.TxtCode))
+                   f.TxtCode.Select()
                    f.TxtCode.Text = "C001"
-                   Assert.False(Validate(f, "TxtCode_Validating", f.TxtCode))
+                   Assert.False(Leave(f.TxtCode))
                    Assert.StartsWith("ALPHA STORES", f.LblAcnm.Text)
                    f.Close()
                End Sub)

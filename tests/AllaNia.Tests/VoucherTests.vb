@@ -1,4 +1,3 @@
-Imports System.ComponentModel
 Imports allaNia
 
 ''' <summary>Vouchers (Transactions menu, Tools > Disagreed Voucher): entered through the voucher
@@ -9,7 +8,7 @@ Public Class VoucherTests
         Ui.Run(Sub()
                    Dim m = Admin()
                    Dim f = OpenFrom(Of Journalvoucher)(m.Journal_Voucher)
-                   Call_(f, "Txtvou_GotFocus", f.Txtvou, EventArgs.Empty)
+                   f.Txtvou.Select()
                    Dim vn = Val(f.Txtvou.Text)
                    Cell(f.KtFlex1, 1, 1, "BANK1")
                    Cell(f.KtFlex1, 1, 4, "250")
@@ -26,8 +25,9 @@ Public Class VoucherTests
                    Assert.Equal("2", led.Rows(1)("le_tc").ToString().Trim())
                    Assert.Equal(250.0, CDbl(led.Rows(1)("le_amt")))
                    Assert.Equal("T2 JOURNAL", Q("select na_nar from nar where na_vtyp='05' and na_vn=" & vn).Rows(0)(0).ToString())
+                   f.Txtvou.Select()
                    f.Txtvou.Text = vn.ToString()
-                   Call_(f, "Txtvou_Validating", f.Txtvou, New CancelEventArgs())
+                   Leave(f.Txtvou)
                    Assert.Equal("BANK1", f.KtFlex1.get_TextMatrix(1, 1))
                    Assert.Equal("CASH", f.KtFlex1.get_TextMatrix(2, 1))
                    Assert.Equal(250.0, Val(f.KtFlex1.get_TextMatrix(2, 5)))
@@ -41,7 +41,7 @@ Public Class VoucherTests
         Ui.Run(Sub()
                    Dim m = Admin()
                    Dim f = OpenFrom(Of ClosingVoucher)(m.Closing_Stoc_Entry)
-                   Call_(f, "Txtvou_GotFocus", f.Txtvou, EventArgs.Empty)
+                   f.Txtvou.Select()
                    Dim vn = Val(f.Txtvou.Text)
                    Cell(f.KtFlex1, 1, 1, "BANK1")
                    Cell(f.KtFlex1, 1, 4, "260")
@@ -66,7 +66,7 @@ Public Class VoucherTests
                    Dim m = Admin()
                    Dim f = OpenFrom(Of ReceiptVoucher)(m.Receipt_Voucher)
                    Assert.Equal("CASH", f.TxtCode.Text.Trim())
-                   Call_(f, "Txtvou_GotFocus", f.Txtvou, EventArgs.Empty)
+                   f.Txtvou.Select()
                    Dim vn = Val(f.Txtvou.Text)
                    Cell(f.KtFlex1, 1, 1, "C001")
                    Assert.StartsWith("ALPHA STORES", f.KtFlex1.get_TextMatrix(1, 2))
@@ -93,7 +93,7 @@ Public Class VoucherTests
         Ui.Run(Sub()
                    Dim m = Admin()
                    Dim f = OpenFrom(Of Journalvoucher)(m.Journal_Voucher)
-                   Call_(f, "Txtvou_GotFocus", f.Txtvou, EventArgs.Empty)
+                   f.Txtvou.Select()
                    Dim vn = Val(f.Txtvou.Text)
                    Cell(f.KtFlex1, 1, 1, "BANK1")
                    Cell(f.KtFlex1, 1, 4, "90")
@@ -134,19 +134,16 @@ Public Class VoucherTests
                    Dim m = Admin()
                    Dim vn = PostJv(m_Date, "T2 CHEQUE", "BANK1", "0", "315", "CASH", "315", "0")
                    Dim f = OpenFrom(Of ChequeReal)(m.Cheque_clearing_entry)
+                   f.TxtCode.Select()
                    f.TxtCode.Text = "BANK1"
-                   Call_(f, "TxtCode_Validating", f.TxtCode, New CancelEventArgs())
+                   Leave(f.TxtCode)
                    f.CmbOpt.SelectedIndex = 1
                    f.CmdShow.PerformClick()
                    Dim r = f.DgvChq.Rows.Cast(Of DataGridViewRow)().SingleOrDefault(Function(x) CStr(x.Cells("VouNo").Value) = "05 " & vn)
                    Assert.True(r IsNot Nothing, "voucher 05 " & vn & " not listed; messages: " & String.Join(" | ", Ui.Messages))
                    Dim cl = New Date(2027, 1, 7)
                    TypeCell(f.DgvChq, r.Index, "ClDate", "07 Jan 2027")
-                   ' The tick, as a click on the box gives it: the box's value changes and the grid hears of it.
-                   f.DgvChq.CurrentCell = r.Cells("Cleared")
-                   f.DgvChq.BeginEdit(True)
-                   CType(r.Cells("Cleared"), IDataGridViewEditingCell).EditingCellFormattedValue = True
-                   f.DgvChq.NotifyCurrentCellDirty(True)
+                   ClickCell(f.DgvChq, r.Index, r.Cells("Cleared").ColumnIndex)
                    f.CmdSave.PerformClick()
                    Dim led = Q("select le_cdt from ledger where le_vtyp='05' and le_vn=" & vn & " and le_cod='BANK1'")
                    Assert.Equal(cl, CDate(led.Rows(0)(0)).Date)
@@ -187,7 +184,9 @@ Public Class VoucherTests
                    f.BtnOk.PerformClick()
                    Dim h = Enumerable.Range(0, f.GridView1.DataRowCount).First(Function(i) Convert.ToString(f.GridView1.GetRowCellValue(i, "s_vtyp")) = "Re" AndAlso Val(f.GridView1.GetRowCellValue(i, "s_vou")) = vn)
                    f.GridView1.FocusedRowHandle = h
-                   Call_(f, "GridView1_KeyDown", f.GridView1, New KeyEventArgs(Keys.Enter))
+                   Dim g = f.GridControl1.Controls.OfType(Of DataGridView)().First()
+                   g.Focus()
+                   Key(g, Keys.Enter)
                    Ui.Until(Function() Ui.Open(Of ReVoucher)() IsNot Nothing AndAlso Ui.Open(Of ReVoucher)().Visible)
                    Dim rv = Ui.Open(Of ReVoucher)()
                    Try
