@@ -224,7 +224,9 @@ Public Class VoucherJobTests
                    Leave(f.TxtCode)
                    f.Txtvou.Select()
                    Dim vn = Val(f.Txtvou.Text)
+                   f.TxtBc.Select()
                    f.TxtBc.Text = "HO"
+                   Leave(f.TxtBc)
                    GridLine(f.GridControl2, "C001", "CrAmount", "415")
                    f.CmdSave.PerformClick()
                    Dim t = Lines("50", vn)
@@ -246,7 +248,9 @@ Public Class VoucherJobTests
                    Leave(f.TxtCode)
                    f.Txtvou.Select()
                    Dim vn = Val(f.Txtvou.Text)
+                   f.TxtBc.Select()
                    f.TxtBc.Text = "HO"
+                   Leave(f.TxtBc)
                    GridLine(f.GridControl2, "S001", "DrAmount", "235")
                    f.CmdSave.PerformClick()
                    Dim t = Lines("55", vn)
@@ -278,8 +282,11 @@ Public Class VoucherJobTests
     ''' <summary>Opens the ledger of code and presses Enter on its last line of voucher type vtyp.</summary>
     Private Shared Sub DrillDown(m As Mainform, code As String, vtyp As String)
         Dim f = OpenFrom(Of LedgerNew)(m.Ledger)
+        f.TxtCode.Select()
         f.TxtCode.Text = code
+        Leave(f.TxtCode)
         f.txtBc.Text = "HO"
+        Leave(f.txtBc)
         f.MskDtf.Value = New Date(2026, 4, 1)
         f.MskDtt.Value = New Date(2027, 3, 31)
         f.BtnOk.PerformClick()
@@ -339,8 +346,12 @@ Public Class VoucherJobTests
                    f.TxtVou.Select()
                    Dim vn = Val(f.TxtVou.Text)
                    Leave(f.TxtVou)
+                   f.txtcode.Select()
                    f.txtcode.Text = "C001"
+                   Leave(f.txtcode)
+                   f.txtBc.Select()
                    f.txtBc.Text = "HO"
+                   Leave(f.txtBc)
                    NoteLines(f.DgvVehicle, "V2SA", 75, "V2SB", 25)
                    f.CmdSave.PerformClick()
                    Dim t = Lines("OC", vn)
@@ -362,8 +373,12 @@ Public Class VoucherJobTests
                    f.TxtVou.Select()
                    Dim vn = Val(f.TxtVou.Text)
                    Leave(f.TxtVou)
+                   f.txtcode.Select()
                    f.txtcode.Text = "S001"
+                   Leave(f.txtcode)
+                   f.txtBc.Select()
                    f.txtBc.Text = "HO"
+                   Leave(f.txtBc)
                    NoteLines(f.DgvVehicle, "V2PU", 65, "V2PV", 15)
                    f.CmdSave.PerformClick()
                    Dim t = Lines("OD", vn)
@@ -430,7 +445,9 @@ Public Class PdcOutTests
         Dim f = OpenFrom(Of PDCOUT)(m.pdcout)
         f.Txtvou.Select()
         Dim vn = Val(f.Txtvou.Text)
+        f.TxtCode.Select()
         f.TxtCode.Text = "V2OP"
+        Leave(f.TxtCode)
         Cell(f.KtFlex1, 1, 1, "S001")
         Cell(f.KtFlex1, 1, 3, chq)
         Cell(f.KtFlex1, 1, 4, Format(m_Date.AddDays(20), "dd/MM/yyyy"))
@@ -489,6 +506,7 @@ Public Class PdcOutTests
                    f.TxtBank.Text = "V2OB"
                    Leave(f.TxtBank)
                    f.TxtBc.Text = "HO"
+                   Leave(f.TxtBc)
                    f.MskDtf.Value = New Date(2026, 4, 1)
                    f.MskDtt.Value = New Date(2027, 3, 31)
                    f.BtnOk.PerformClick()
