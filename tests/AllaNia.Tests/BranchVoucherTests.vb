@@ -1,4 +1,3 @@
-Imports System.ComponentModel
 Imports allaNia
 
 ''' <summary>Typing into a grid as a user does: the cell is made current (a click), its editor opened,
@@ -24,15 +23,11 @@ Friend Module GridTyping
     End Sub
 End Module
 
-''' <summary>Branch-wise vouchers (Transactions > Branchwise …): grid lines typed or entered into the
-''' screen's table, saved with CmdSave, read back from the ledger and by reloading the number.</summary>
+''' <summary>Branch-wise vouchers (Transactions > Branchwise …): grid lines typed into the screen's
+''' grid, saved with CmdSave, read back from the ledger and by reloading the number.</summary>
 Public Class BranchVoucherTests
     Private Shared Function AcId(code As String) As Double
         Return CDbl(Q("select ac_id from acmas where ac_cod='" & code & "'").Rows(0)(0))
-    End Function
-
-    Private Shared Function BrId() As Double
-        Return CDbl(Q("select br_id from brmas where br_cod='HO'").Rows(0)(0))
     End Function
 
     <Fact>
@@ -40,14 +35,14 @@ Public Class BranchVoucherTests
         Ui.Run(Sub()
                    Dim m = Admin()
                    Dim f = OpenFrom(Of BRRctvouXgrid)(m.branchwisereceiptvoucher)
+                   f.TxtCode.Select()
                    f.TxtCode.Text = "CASH"
-                   Call_(f, "TxtCode_Validating", f.TxtCode, New CancelEventArgs())
-                   Call_(f, "Txtvou_GotFocus", f.Txtvou, EventArgs.Empty)
+                   Leave(f.TxtCode)
+                   f.Txtvou.Select()
                    Dim vn = Val(f.Txtvou.Text)
                    f.TxtBc.Text = "HO"
-                   Dim t = CType(Field(f, "SpDt"), DataTable)
-                   Dim r1 = t.NewRow() : r1("Sn") = 1 : r1("AcCode") = "C001" : r1("Branch") = "HO" : r1("RefNo") = "T2R1" : r1("CrAmount") = 120 : r1("Acid") = AcId("C001") : r1("Brid") = BrId() : t.Rows.Add(r1)
-                   Dim r2 = t.NewRow() : r2("Sn") = 2 : r2("AcCode") = "S001" : r2("Branch") = "HO" : r2("RefNo") = "T2R2" : r2("CrAmount") = 80 : r2("Acid") = AcId("S001") : r2("Brid") = BrId() : t.Rows.Add(r2)
+                   TypeLine(f.GridControl2, "C001", "CrAmount", "120")
+                   TypeLine(f.GridControl2, "S001", "CrAmount", "80")
                    f.CmdSave.PerformClick()
                    Dim led = Q("select le_sn, le_cod, le_tc, le_amt from ledger where le_vtyp='M1' and le_vn=" & vn & " order by le_sn")
                    Assert.Equal(3, led.Rows.Count)
@@ -59,24 +54,15 @@ Public Class BranchVoucherTests
                    Assert.Equal(120.0, CDbl(led.Rows(1)("le_amt")))
                    Assert.Equal("S001", led.Rows(2)("le_cod").ToString())
                    Assert.Equal(80.0, CDbl(led.Rows(2)("le_amt")))
+                   f.Txtvou.Select()
                    f.Txtvou.Text = vn.ToString()
-                   Call_(f, "Txtvou_Validating", f.Txtvou, New CancelEventArgs())
+                   Leave(f.Txtvou)
                    Dim back = CType(Field(f, "SpDt"), DataTable)
                    Assert.Equal(2, back.Rows.Count)
                    Assert.Equal("C001", back.Rows(0)("AcCode").ToString())
                    Assert.Equal(80.0, CDbl(back.Rows(1)("CrAmount")))
                    f.Close()
                End Sub)
-    End Sub
-
-    ''' <summary>A grid line as the screen's table holds it.</summary>
-    Private Shared Sub Line(t As DataTable, sn As Integer, code As String, ref As String, ParamArray amounts() As Object)
-        Dim r = t.NewRow()
-        r("Sn") = sn : r("AcCode") = code : r("Branch") = "HO" : r("RefNo") = ref : r("Acid") = AcId(code) : r("Brid") = BrId()
-        For i = 0 To amounts.Length - 1 Step 2
-            r(CStr(amounts(i))) = amounts(i + 1)
-        Next
-        t.Rows.Add(r)
     End Sub
 
     ''' <summary>Types one line into a branch-wise screen's grid: account, branch and amount, each with Enter.</summary>
@@ -146,12 +132,11 @@ Public Class BranchVoucherTests
         Ui.Run(Sub()
                    Dim m = Admin()
                    Dim f = OpenFrom(Of BrJVXgrid)(m.BranchwiseJournalVoucher)
-                   Call_(f, "Txtvou_GotFocus", f.Txtvou, EventArgs.Empty)
+                   f.Txtvou.Select()
                    Dim vn = Val(f.Txtvou.Text)
                    f.TxtBc.Text = "HO"
-                   Dim t = CType(Field(f, "SpDt"), DataTable)
-                   Line(t, 1, "BANK1", "T2J1", "DrAmount", 66.0)
-                   Line(t, 2, "CASH", "T2J2", "CrAmount", 66.0)
+                   TypeLine(f.GridControl2, "BANK1", "DrAmount", "66")
+                   TypeLine(f.GridControl2, "CASH", "CrAmount", "66")
                    f.CmdSave.PerformClick()
                    Dim led = Q("select le_cod, le_tc, le_amt from ledger where le_vtyp='MJ' and le_vn=" & vn & " order by le_sn")
                    Assert.Equal(2, led.Rows.Count)
@@ -169,12 +154,11 @@ Public Class BranchVoucherTests
         Ui.Run(Sub()
                    Dim m = Admin()
                    Dim f = OpenFrom(Of BrJVXgrid)(m.BranchwiseJournalVoucher)
-                   Call_(f, "Txtvou_GotFocus", f.Txtvou, EventArgs.Empty)
+                   f.Txtvou.Select()
                    Dim vn = Val(f.Txtvou.Text)
                    f.TxtBc.Text = "HO"
-                   Dim t = CType(Field(f, "SpDt"), DataTable)
-                   Line(t, 1, "BANK1", "T2J3", "DrAmount", 67.0)
-                   Line(t, 2, "CASH", "T2J4", "CrAmount", 61.0)
+                   TypeLine(f.GridControl2, "BANK1", "DrAmount", "67")
+                   TypeLine(f.GridControl2, "CASH", "CrAmount", "61")
                    Dim before = Ui.Messages.Count
                    f.CmdSave.PerformClick()
                    Ui.Until(Function() Ui.Messages.Count > before)
@@ -229,9 +213,10 @@ Public Class BranchVoucherTests
                    Dim m = Admin()
                    Account("T2QI", "T2 PDC IN 2", "CUA")
                    Dim f = OpenFrom(Of PDCIn)(m.PDCIN)
+                   f.TxtCode.Select()
                    f.TxtCode.Text = "T2QI"
-                   Call_(f, "TxtCode_Validating", f.TxtCode, New CancelEventArgs())
-                   Call_(f, "Txtvou_GotFocus", f.Txtvou, EventArgs.Empty)
+                   Leave(f.TxtCode)
+                   f.Txtvou.Select()
                    Dim vn = Val(f.Txtvou.Text)
                    Cell(f.KtFlex1, 1, 1, "C001")
                    Cell(f.KtFlex1, 1, 3, "CHQ77")
@@ -262,10 +247,12 @@ Public Class BranchVoucherTests
                    Dim chq = "T2R" & DateTime.Now.Ticks Mod 100000
                    PostReceipt(New Date(2026, 11, 2), "C001", 515, chq, "T2RI")
                    Dim f = OpenFrom(Of PDCReal)(m.PDCRealisationToolStripMenuItem)
+                   f.TxtBank.Select()
                    f.TxtBank.Text = "T2RB"
-                   Call_(f, "TxtBank_Validating", f.TxtBank, New CancelEventArgs())
+                   Leave(f.TxtBank)
+                   f.TxtBc.Select()
                    f.TxtBc.Text = "HO"
-                   Call_(f, "TxtBc_Validating", f.TxtBc, New CancelEventArgs())
+                   Leave(f.TxtBc)
                    f.MskDtf.Value = New Date(2026, 4, 1)
                    f.MskDtt.Value = New Date(2027, 3, 31)
                    f.BtnOk.PerformClick()
@@ -273,10 +260,12 @@ Public Class BranchVoucherTests
                    Dim r = t.Rows.Cast(Of DataRow)().SingleOrDefault(Function(x) x("LE_RN").ToString() = chq)
                    Assert.True(r IsNot Nothing, Dump(t))
                    Dim id = CDbl(r("LE_ID"))
-                   r("Sel") = True
+                   ' The cheque is ticked with a click on its box.
+                   Dim sel = f.DgvPdc.GetCellDisplayRectangle(f.DgvPdc.Columns("Sel").Index, t.Rows.IndexOf(r), False)
+                   Click(f.DgvPdc, sel.X + sel.Width \ 2, sel.Y + sel.Height \ 2)
                    f.dtpdt.Value = New Date(2026, 11, 9)
                    Dim before = CInt(Q("select count(*) from ledger where le_vtyp='PR'").Rows(0)(0))
-                   f.CmdSave.PerformClick()
+                   Click(f.CmdSave)
                    Dim pr = Q("select le_cod, le_tc, le_amt, le_dt from ledger where le_vtyp='PR' and le_vn=(select max(le_vn) from ledger where le_vtyp='PR') order by le_tc")
                    Assert.True(CInt(Q("select count(*) from ledger where le_vtyp='PR'").Rows(0)(0)) > before, "no PR line; messages: " & String.Join(" | ", Ui.Messages))
                    Assert.Equal("T2RB", pr.Rows(0)("le_cod").ToString())

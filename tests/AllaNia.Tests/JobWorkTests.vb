@@ -46,11 +46,13 @@ Public Class JobWorkTests
                    m.JobBillingToolStripMenuItem.PerformClick()
                    Dim b = m.MdiChildren.OfType(Of JOBBILL)().Last()
                    b.TxtRc.Text = "R01"
+                   b.TxtCrCode.Select()
                    b.TxtCrCode.Text = "C001"
-                   Assert.False(Validate(b, "TxtCrCode_Validating"))
+                   Assert.False(Leave(b.TxtCrCode))
                    b.CmdCust.PerformClick()
                    Dim row = b.DgvPend.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("JobNo").Value) = "JW2-B1")
-                   row.Cells("Sel").Value = True
+                   ' A click on the row ticks it.
+                   ClickCell(b.DgvPend, row.Index, b.DgvPend.Columns("JobNo").Index)
                    b.BtnPexit.PerformClick()
                    Assert.Equal(300.0, Val(b.LblNet.Text))
                    b.ChkPrint.Checked = False
@@ -183,8 +185,9 @@ Public Class JobWorkTests
                    Dim stid = JobInward("JW2GOLD", 10)
                    m.JobOutwardToolStripMenuItem.PerformClick()
                    Dim f = m.MdiChildren.OfType(Of JOBOUTWARD)().Last()
+                   f.txtSupCode.Select()
                    f.txtSupCode.Text = "C001"
-                   Assert.False(Validate(f, "txtSupCode_Validating"))
+                   Assert.False(Leave(f.txtSupCode))
                    f.KtFlex1.Focus()
                    Application.DoEvents()
                    T2.Cell(f.KtFlex1, 1, 1, "JW2GOLD")
@@ -192,8 +195,11 @@ Public Class JobWorkTests
                    T2.Cell(f.KtFlex1, 1, 3, "4")
                    Dim row = f.DgStock.Rows.Cast(Of DataGridViewRow)().First(Function(r) CLng(Val(r.Cells("st_id").Value)) = stid)
                    Assert.Equal(10.0, Val(row.Cells("ST_QTY").Value))
-                   f.DgStock.CurrentCell = row.Cells("ST_VN")
-                   Handler(f, "DgStock_KeyDown", f.DgStock, New KeyEventArgs(Keys.Enter))
+                   ' The stock grid has the focus: Down reaches the inward's row, Enter picks it.
+                   For i = f.DgStock.CurrentCell.RowIndex + 1 To row.Index
+                       Key(f.DgStock, Keys.Down)
+                   Next
+                   Key(f.DgStock, Keys.Enter)
                    Assert.Equal(stid, CLng(Val(f.KtFlex1.get_TextMatrix(1, 8))))
                    Ui.AnswerYes = True
                    Try
@@ -203,8 +209,9 @@ Public Class JobWorkTests
                    End Try
                    Assert.Equal(-4.0, CDbl(Q("select sum(st_qty) from jobstomas where st_typ = 'JO' and st_cod = 'JW2GOLD'").Rows(0)(0)))
                    ' The next outward's stock grid shows what is left of that inward.
+                   f.txtSupCode.Select()
                    f.txtSupCode.Text = "C001"
-                   Assert.False(Validate(f, "txtSupCode_Validating"))
+                   Assert.False(Leave(f.txtSupCode))
                    T2.Cell(f.KtFlex1, 1, 1, "JW2GOLD")
                    T2.Cell(f.KtFlex1, 1, 3, "1")
                    Assert.Equal(6.0, Val(f.DgStock.Rows.Cast(Of DataGridViewRow)().First(Function(r) CLng(Val(r.Cells("st_id").Value)) = stid).Cells("ST_QTY").Value))
@@ -222,10 +229,12 @@ Public Class JobWorkTests
                    Dim stid = JobInward("JW2BAR", 20)
                    m.ProductionToolStripMenuItem.PerformClick()
                    Dim f = m.MdiChildren.OfType(Of JOBCONVERSION)().Last()
+                   f.txtSupCode.Select()
                    f.txtSupCode.Text = "C001"
-                   Assert.False(Validate(f, "txtSupCode_Validating"))
+                   Assert.False(Leave(f.txtSupCode))
+                   f.TxtFromCode.Select()
                    f.TxtFromCode.Text = "JW2BAR"
-                   Assert.False(Validate(f, "TxtFromCode_Validating"))
+                   Assert.False(Leave(f.TxtFromCode))
                    f.KtFlex1.Focus()
                    Application.DoEvents()
                    T2.Cell(f.KtFlex1, 1, 1, "JW2RING")
@@ -235,8 +244,11 @@ Public Class JobWorkTests
                    T2.Cell(f.KtFlex1, 1, 3, "5")
                    Assert.Equal(5.0, Val(f.LblQty.Text))
                    Dim row = f.DgStock.Rows.Cast(Of DataGridViewRow)().First(Function(r) CLng(Val(r.Cells("ST_ID").Value)) = stid)
-                   f.DgStock.CurrentCell = row.Cells("ST_VN")
-                   Handler(f, "DgStock_KeyDown", f.DgStock, New KeyEventArgs(Keys.Enter))
+                   ' The stock grid has the focus: Down reaches the inward's row, Enter picks it.
+                   For i = f.DgStock.CurrentCell.RowIndex + 1 To row.Index
+                       Key(f.DgStock, Keys.Down)
+                   Next
+                   Key(f.DgStock, Keys.Enter)
                    Ui.AnswerYes = True
                    Try
                        f.BtnUpdate.PerformClick()
@@ -282,11 +294,13 @@ Public Class JobWorkTests
                    Van("JW2SOAP", 30)
                    m.LocationIssueToolStripMenuItem.PerformClick()
                    Dim f = m.MdiChildren.OfType(Of Locissue)().Last()
+                   f.TxtCrCode.Select()
                    f.TxtCrCode.Text = "JW2VAN"
-                   Assert.False(Validate(f, "TxtCrCode_Validating"))
+                   Assert.False(Leave(f.TxtCrCode))
                    Assert.Equal("TOWN VAN", f.LblCrcode.Text)
+                   f.TxtRc.Select()
                    f.TxtRc.Text = "R01"
-                   Assert.False(Validate(f, "TxtRc_Validating"))
+                   Assert.False(Leave(f.TxtRc))
                    TypeCell(f.DgvItems, 0, "Code", "JW2SOAP")
                    TypeCell(f.DgvItems, 0, "Qty", "12")
                    Assert.Equal("SOAP JW2SOAP", CStr(f.DgvItems.Rows(0).Cells("Product").Value))
@@ -337,8 +351,9 @@ Public Class JobWorkTests
                    Assert.Equal(15.0, BranchStock("JW2TEA"))
                    m.LocationIssueToolStripMenuItem1.PerformClick()
                    Dim f = m.MdiChildren.OfType(Of LocReturn)().Last()
+                   f.TxtCrCode.Select()
                    f.TxtCrCode.Text = "JW2VAN"
-                   Assert.False(Validate(f, "TxtCrCode_Validating"))
+                   Assert.False(Leave(f.TxtCrCode))
                    Dim row = f.DgvRpt.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("Code").Value) = "JW2TEA")
                    Assert.Equal(5.0, Val(row.Cells("Rct_Qty").Value))
                    Assert.Equal(5.0, Val(row.Cells("Stock_Qty").Value))
@@ -432,7 +447,7 @@ Public Class JobWorkTests
                    Dim f = m.MdiChildren.OfType(Of RentIssue)().Last()
                    f.txtorderno.Text = "JW2R2"
                    f.btndocument.PerformClick()
-                   AddRow(f.Dgv, 1, "ID PROOF", DBNull.Value, DBNull.Value, "jw2id.pdf", "", "")
+                   GridTyping.Type(f.Dgv, 0, "DT_DES", "ID PROOF")
                    f.CmdDSave.PerformClick()
                    Assert.Equal("Document Details Saved", Ui.LastMessage())
                    f.btndocument.PerformClick()
@@ -455,11 +470,12 @@ Public Class JobWorkTests
                    f.BtnGenerate.PerformClick()
                    Dim row = f.Dgvdis.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("BillNo").Value) = "JW2D1")
                    Assert.Equal("JW2 PARTY", CStr(row.Cells("Party").Value))
-                   f.Dgvdis.CurrentCell = row.Cells("BillNo")
+                   ClickCell(f.Dgvdis, row.Index, row.Cells("BillNo").ColumnIndex)
                    ' The delivery men are suggested as name|code.
                    Assert.Contains("VINOD|JW2DM", f.TxtDespby.AutoCompleteCustomSource.Cast(Of String)())
+                   f.TxtDespby.Select()
                    f.TxtDespby.Text = "VINOD|JW2DM"
-                   Assert.False(Validate(f, "TxtDespby_Validating"))
+                   Assert.False(Leave(f.TxtDespby))
                    f.BtnUPdate.PerformClick()
                    Assert.Equal("VINOD", CStr(row.Cells("DispatchedBy").Value))
                    Dim h = Q("select sh_dmcod, sh_dispdt from salhead where sh_no = 'JW2D1'").Rows(0)
