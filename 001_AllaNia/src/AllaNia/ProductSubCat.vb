@@ -8,6 +8,8 @@ Public Class ProductSubCat
     Dim prodatafn As New ClassProcatFn
 
     Dim Bdt As New DataTable
+    ' The code whose record the screen holds.
+    Dim LoadedCode As String
     Dim Userdata As New ClassUserMas
     Dim Userdatafn As New ClassUserMasFn
     Private Sub ProductCategory_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
@@ -58,6 +60,7 @@ Public Class ProductSubCat
     ''' a fresh validation.
     ''' </summary>
     Private Sub txtcode_gotfocus(sender As Object, e As EventArgs) Handles TxtCode.GotFocus
+        LoadedCode = Nothing
         ClearAll()
     End Sub
     Sub ClearAll()
@@ -108,6 +111,8 @@ Public Class ProductSubCat
         For Each rw As DataRow In Bdt.Rows
             tmpdt.Rows.Add(RnullS(rw.Item("BS_Barcode")))
         Next
+        ' Under Mono the grid's own new row loses what is typed into it, so the table keeps a blank last row instead.
+        tmpdt.Rows.Add() : tmpdt.DefaultView.AllowNew = False
         DgvPack.DataSource = tmpdt
 
 
@@ -151,6 +156,9 @@ Public Class ProductSubCat
         End If
         ' An empty code keeps the focus in the code box.
         If Len(Trim(TxtCode.Text)) = 0 Then e.Cancel = True : Exit Sub
+        ' Under Mono the end of each edit in the barcode grid validates this box again: the record
+        ' of the code already loaded is not read again over the edits.
+        If LoadedCode IsNot Nothing AndAlso LoadedCode = TxtCode.Text Then Exit Sub
 
         ' Fills Bdt and prodata. CSCEXISTS then decides between adding and editing.
         prodatafn.GetProsubCatMas(Trim(TxtCode.Text), Bdt, prodata)
@@ -173,6 +181,7 @@ Public Class ProductSubCat
             Editing = True
         End If
         ScatterSub()
+        LoadedCode = TxtCode.Text
 
 
     End Sub
@@ -268,6 +277,11 @@ Public Class ProductSubCat
 
     Private Sub DgvPack_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles DgvPack.CellContentClick
 
+    End Sub
+
+    ''' <summary>Typing into the blank last row gives the grid the next blank row.</summary>
+    Private Sub DgvPack_CellBeginEdit(ByVal sender As Object, ByVal e As DataGridViewCellCancelEventArgs) Handles DgvPack.CellBeginEdit
+        If e.RowIndex = DgvPack.Rows.Count - 1 Then CType(DgvPack.DataSource, DataTable).Rows.Add()
     End Sub
 
     Private Sub DgvPack_KeyDown(sender As Object, e As KeyEventArgs) Handles DgvPack.KeyDown
