@@ -767,7 +767,6 @@ Partial Class Billing
         Me.TxtMob.Name = "TxtMob"
         Me.TxtMob.Size = New System.Drawing.Size(164, 27)
         Me.TxtMob.TabIndex = 0
-        Me.TxtMob.Visible = False
         Me.Controls.Add(Me.TxtMob)
         '
         'Label33

@@ -1739,7 +1739,6 @@ Partial Class DCtoInv
         Me.TxtMob.Name = "TxtMob"
         Me.TxtMob.Size = New System.Drawing.Size(164, 27)
         Me.TxtMob.TabIndex = 0
-        Me.TxtMob.Visible = False
         '
         'Label33
         '

@@ -2461,7 +2461,6 @@ Partial Class JOBBILL
         Me.TxtMob.Name = "TxtMob"
         Me.TxtMob.Size = New System.Drawing.Size(164, 27)
         Me.TxtMob.TabIndex = 0
-        Me.TxtMob.Visible = False
         '
         'Label33
         '
