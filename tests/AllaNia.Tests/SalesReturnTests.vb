@@ -61,17 +61,16 @@ Public Class SalesReturnTests
                    Dim no = DcNote("S3DR", 12, 3)
                    Assert.Equal(was - 3, Stock("S3DR"))
                    Dim f = Screens.OpenFrom(Of DCReturn)(m.DCReturnToolStripMenuItem)
-                   f.TxtCrCode.Text = "C001"
-                   Assert.False(Screens.Validate(f, "TxtCrCode_Validating"))
-                   f.CmdCust.PerformClick()
+                   Assert.False(Type(f.TxtCrCode, "C001"))
+                   Type(f.TxtRc, "R01")
+                   Click(f.CmdCust)
                    Dim pend = CType(f.DgvPend.DataSource, DataTable)
-                   f.DgvPend.DataSource = Nothing
-                   f.DgvPend.DataSource = pend
-                   pend.Select("DCNo = '" & no & "'").Single()("Sel") = True
+                   ' A click on the note's row ticks it.
+                   ClickCell(f.DgvPend, pend.Rows.IndexOf(pend.Select("DCNo = '" & no & "'").Single()), 0)
                    f.BtnPexit.PerformClick()
                    Assert.Equal("S3DR", f.KtFlex1.TextMatrix(1, 1))
                    ' Two of the three come back.
-                   f.KtFlex1.TextMatrix(1, 3) = "2"
+                   T2.Cell(f.KtFlex1, 1, 3, "2")
                    f.BtnPrint.PerformClick()
                    Dim pdf = Printed()
                    Assert.Contains("S3DR", pdf)
@@ -109,11 +108,12 @@ Public Class SalesReturnTests
                    Call New ClassBillingFn().UpdateOFFERBill(bill, msg)
                    Assert.True(bill.Billno <> "", msg)
                    Dim f = Screens.OpenFrom(Of BillEdit)(m.BillEditToolStripMenuItem)
-                   f.TxtBillno.Text = bill.Billno
-                   Assert.False(Screens.Validate(f, "TxtBillno_Validating"))
+                   Assert.False(Type(f.TxtBillno, bill.Billno))
                    Assert.Equal("S3BE", f.KtFlex1.TextMatrix(1, 1))
                    Assert.Equal(2.0, Val(f.KtFlex1.TextMatrix(1, 3)))
-                   f.KtFlex1.TextMatrix(1, 3) = "5"
+                   ' The line's code is entered again (its stock is shown), then the new qty.
+                   T2.Cell(f.KtFlex1, 1, 1, "S3BE")
+                   T2.Cell(f.KtFlex1, 1, 3, "5")
                    Ui.CloseModalForms = True
                    Try
                        f.BtnPrint.PerformClick()
@@ -132,20 +132,18 @@ Public Class SalesReturnTests
         Ui.Run(Sub()
                    Dim m = T2.Admin()
                    Dim f = Screens.OpenFrom(Of BillEdit)(m.BillEditToolStripMenuItem)
-                   f.TxtBillno.Text = "S3NOBILL"
-                   Assert.True(Screens.Validate(f, "TxtBillno_Validating"))
+                   Assert.True(Type(f.TxtBillno, "S3NOBILL"))
                    Assert.Equal("", Trim(f.KtFlex1.TextMatrix(1, 1)))
                    Close()
                End Sub)
     End Sub
 
-    ''' <summary>Types text into box and leaves it as Tab does, so its Validating runs.</summary>
-    Private Shared Sub Type(box As Control, text As String)
-        box.Focus()
+    ''' <summary>Types text into box and leaves it with Tab, so its Validating runs; True when the box keeps the focus.</summary>
+    Private Shared Function Type(box As Control, text As String) As Boolean
+        box.Select()
         box.Text = text
-        box.FindForm().SelectNextControl(box, True, True, True, True)
-        Application.DoEvents()
-    End Sub
+        Return Screens.Leave(box)
+    End Function
 
     ''' <summary>Sales Return c of bill no to C001: its lines recalled with the bill button, qty typed
     ''' into the first line, saved with the print button.</summary>

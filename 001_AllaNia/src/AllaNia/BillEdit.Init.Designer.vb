@@ -336,6 +336,7 @@ Partial Class BillEdit
         '
         Me.TxtBillno.Location = New System.Drawing.Point(8, 8)
         Me.TxtBillno.Name = "TxtBillno"
+        Me.TxtBillno.TabIndex = 1
         Me.TxtBillno.Size = New System.Drawing.Size(120, 22)
         Me.Controls.Add(Me.TxtBillno)
         '
