@@ -42,15 +42,13 @@ Public Class SalesJobTests
                    Dim before = Stock("S2POS")
                    Dim p = Screens.OpenFrom(Of POSNEW)(m.POSBillingToolStripMenuItem)
                    p.TxtRc.Text = "R01"
-                   p.TxtPc.Text = "S2POS"
-                   T2.Call_(p, "TxtPc_Validating", p, New System.ComponentModel.CancelEventArgs())
-                   Application.DoEvents()
+                   Type(p.TxtPc, "S2POS")
                    Assert.Equal(20.0, Val(p.Lblnet.Text))
-                   T2.Call_(p, "BtnPayCash_Click", p, EventArgs.Empty)
-                   p.TxtCashPaid.Text = "20"
+                   p.BtnPayCash.PerformClick()
+                   p.TxtCashPaid2.Text = "20"
                    Ui.CloseModalForms = True
                    Try
-                       T2.Call_(p, "BtnCashOk_Click", p, EventArgs.Empty)
+                       p.BtnCashOk2.PerformClick()
                    Finally
                        Ui.CloseModalForms = False
                    End Try
@@ -75,13 +73,12 @@ Public Class SalesJobTests
                    Next
                    Dim p = Screens.OpenFrom(Of POSNEW)(m.POSBillingToolStripMenuItem)
                    p.TxtRc.Text = "R01"
-                   p.TxtPc.Text = "S2TAX"
-                   Screens.Validate(p, "TxtPc_Validating")
-                   Screens.Handler(p, "BtnPayCash_Click", p, EventArgs.Empty)
-                   p.TxtCashPaid.Text = Trim(p.Lblnet.Text)
+                   Type(p.TxtPc, "S2TAX")
+                   p.BtnPayCash.PerformClick()
+                   p.TxtCashPaid2.Text = Trim(p.Lblnet.Text)
                    Ui.CloseModalForms = True
                    Try
-                       Screens.Handler(p, "BtnCashOk_Click", p, EventArgs.Empty)
+                       p.BtnCashOk2.PerformClick()
                    Finally
                        Ui.CloseModalForms = False
                    End Try
@@ -104,10 +101,8 @@ Public Class SalesJobTests
                    Assert.True(Srv.fbUPDAquery(m_Constring, "update stomas set st_mrp = 0 where st_cod = 'S2M0'", "", ""))
                    Assert.True(Srv.fbUPDAquery(m_Constring, "update promas set pm_mrp = 0 where pm_cod = 'S2M0'", "", ""))
                    Dim p = Screens.OpenFrom(Of POSNEW)(m.POSBillingToolStripMenuItem)
-                   p.TxtPc.Select()
-                   p.TxtPc.Text = "S2M0"
                    ' Tab leaves the item box for the grid: the item goes into the bill.
-                   p.SelectNextControl(p.TxtPc, True, True, True, True)
+                   Type(p.TxtPc, "S2M0")
                    Assert.Equal(12.0, Val(p.Lblnet.Text))
                    p.BtnPayCash.PerformClick()
                    p.TxtCashPaid2.Text = "12"
@@ -145,10 +140,8 @@ Public Class SalesJobTests
                    Dim m = T2.Admin()
                    Product("S2QT", 15, 10)
                    Dim q = Screens.OpenFrom(Of QUOTE)(m.QuotationToolStripMenuItem)
-                   q.TxtRc.Text = "R01"
-                   Screens.Validate(q, "TxtRc_Validating")
-                   q.TxtCrCode.Text = "C001"
-                   Screens.Validate(q, "TxtCrCode_Validating")
+                   Type(q.TxtRc, "R01")
+                   Type(q.TxtCrCode, "C001")
                    T2.Cell(q.KtFlex1, 1, 1, "S2QT")
                    Assert.StartsWith("ITEM S2QT", q.KtFlex1.TextMatrix(1, 2))
                    T2.Cell(q.KtFlex1, 1, 3, "4")
@@ -191,14 +184,12 @@ Public Class SalesJobTests
                    Dim no = Bill("S2RT", 3, 10)
                    Dim before = Stock("S2RT")
                    Dim c = Screens.OpenFrom(Of CreditNote)(m.SalesReturnToolStripMenuItem)
-                   c.TxtCrCode.Text = "C001"
-                   Screens.Validate(c, "TxtCrCode_Validating")
+                   Type(c.TxtCrCode, "C001")
+                   c.TxtRc.Text = "R01"
                    c.txtorderno.Text = no
                    c.BtnSrt.PerformClick()
                    Assert.Equal("S2RT", c.KtFlex1.TextMatrix(1, 1))
-                   c.KtFlex1.TextMatrix(1, 3) = "1"
-                   c.TxtRc.Text = "R01"
-                   T2.Call_(c, "Calc_Total")
+                   T2.Cell(c.KtFlex1, 1, 3, "1")
                    Assert.Equal(10.0, Val(c.LblNet.Text))
                    Ui.CloseModalForms = True
                    Try
@@ -234,8 +225,7 @@ Public Class SalesJobTests
                    Dim no = Transfer("S2TC", 5, 8)
                    Assert.Equal(before - 5, Stock("S2TC"))
                    Dim f = Screens.OpenFrom(Of Tfrcancel)(m.TransferCancelToolStripMenuItem)
-                   f.TxtBillno.Text = no
-                   Assert.False(Screens.Validate(f, "TxtBillno_Validating"))
+                   Assert.False(Type(f.TxtBillno, no))
                    Assert.Equal("S2B S2 BRANCH", f.LblParty.Text)
                    Ui.AnswerYes = True
                    Try
@@ -257,11 +247,9 @@ Public Class SalesJobTests
                    Product("S2TP", 9, 30)
                    Dim no = Transfer("S2TP", 2, 9)
                    Dim f = Screens.OpenFrom(Of Tfrcopy)(m.TransferCopyToolStripMenuItem)
-                   f.TxtBillno.Text = "S2NONE"
-                   Assert.True(Screens.Validate(f, "TxtBillno_Validating"))
+                   Assert.True(Type(f.TxtBillno, "S2NONE"))
                    Assert.Equal("Transfer not found", Ui.LastMessage())
-                   f.TxtBillno.Text = no
-                   Assert.False(Screens.Validate(f, "TxtBillno_Validating"))
+                   Assert.False(Type(f.TxtBillno, no))
                    Assert.Equal(18.0, Val(f.LblAmt.Text))
                    f.BtnPrint.PerformClick()
                    Ui.Until(Function() Ui.Open(Of Rpt_Viewer)() IsNot Nothing)
@@ -280,8 +268,7 @@ Public Class SalesJobTests
                    Next
                    Dim before = CDbl(Screens.Scalar("select sum(p_pointamt * p_trn) from points where p_lmcod = 'S2L1'"))
                    Dim f = Screens.OpenFrom(Of Redeem)(m.RedeemPointToolStripMenuItem)
-                   f.TxtMobile.Text = "9000000216"
-                   Assert.False(Screens.Validate(f, "TxtMobile_Validating"))
+                   Assert.False(Type(f.TxtMobile, "9000000216"))
                    Assert.Equal("S2 MEMBER", f.LblName.Text)
                    Assert.Equal(before, Val(f.LblBalance.Text))
                    f.TxtRc.Text = "R01"
@@ -296,7 +283,7 @@ Public Class SalesJobTests
 
     ''' <summary>Lists the documents of today on the copy screen f (EINV or ECRN) and returns the grid's rows.</summary>
     Private Shared Function Listed(f As Form) As DataTable
-        Screens.Handler(f, "BtnShow_Click", f, EventArgs.Empty)
+        CType(f.Controls.Find("BtnShow", True)(0), Button).PerformClick()
         Return CType(CType(f.Controls("DgvBills"), DataGridView).DataSource, DataTable)
     End Function
 
@@ -364,19 +351,15 @@ Public Class SalesJobTests
                    Call New ClassBillingFn().UpdateOFFERBill(dc, msg)
                    Assert.True(dc.Billno <> "", msg)
                    Dim f = Screens.OpenFrom(Of DCtoInv)(m.DCToInvoiceToolStripMenuItem)
-                   f.TxtCrCode.Text = "C001"
-                   Screens.Validate(f, "TxtCrCode_Validating")
-                   f.CmdCust.PerformClick()
+                   Type(f.TxtCrCode, "C001")
+                   Type(f.TxtRc, "R01")
+                   Click(f.CmdCust)
                    Dim pend = CType(f.DgvPend.DataSource, DataTable)
-                   ' Under Mono the grid shows a column added to its table after binding (Sel) only when bound again.
-                   f.DgvPend.DataSource = Nothing
-                   f.DgvPend.DataSource = pend
-                   pend.Select("DCNo = '" & dc.Billno & "'").Single()("Sel") = True
-                   f.DgvPend.CurrentCell = f.DgvPend.Rows(pend.Rows.IndexOf(pend.Select("DCNo = '" & dc.Billno & "'").Single())).Cells(0)
+                   ' A click on the note's row ticks it.
+                   ClickCell(f.DgvPend, pend.Rows.IndexOf(pend.Select("DCNo = '" & dc.Billno & "'").Single()), 0)
                    f.BtnPexit.PerformClick()
                    Assert.Equal("S2DI", f.KtFlex1.TextMatrix(1, 1))
                    Assert.Equal(22.0, Val(f.LblNet.Text))
-                   f.TxtRc.Text = "R01"
                    Ui.CloseModalForms = True
                    Try
                        f.BtnPrint.PerformClick()
@@ -401,14 +384,13 @@ Public Class SalesJobTests
                    Next
                    Dim p = Screens.OpenFrom(Of POSNEW)(m.POSBillingToolStripMenuItem)
                    p.TxtRc.Text = "R01"
-                   p.TxtPc.Text = "S2OF"
-                   Screens.Validate(p, "TxtPc_Validating")
-                   Screens.Handler(p, "BtnPayCash_Click", p, EventArgs.Empty)
+                   Type(p.TxtPc, "S2OF")
+                   p.BtnPayCash.PerformClick()
                    Assert.Equal(45.0, Val(p.Lblnet.Text))
-                   p.TxtCashPaid.Text = "45"
+                   p.TxtCashPaid2.Text = "45"
                    Ui.CloseModalForms = True
                    Try
-                       Screens.Handler(p, "BtnCashOk_Click", p, EventArgs.Empty)
+                       p.BtnCashOk2.PerformClick()
                    Finally
                        Ui.CloseModalForms = False
                    End Try
@@ -419,13 +401,13 @@ Public Class SalesJobTests
                End Sub)
     End Sub
 
-    ''' <summary>Types text into box and leaves it as Tab does, so its Validating runs.</summary>
-    Private Shared Sub Type(box As Control, text As String)
-        box.Focus()
+    ''' <summary>Types text into box and leaves it with Tab, so its Validating runs; True when the box keeps the focus
+    ''' (its form's active control: after a message box no window has the focus under Xvfb).</summary>
+    Private Shared Function Type(box As Control, text As String) As Boolean
+        box.Select()
         box.Text = text
-        box.FindForm().SelectNextControl(box, True, True, True, True)
-        Application.DoEvents()
-    End Sub
+        Return Screens.Leave(box) OrElse box.FindForm().ActiveControl Is box
+    End Function
 
     ''' <summary>Opens Billing from its menu for salesman R01 and customer cus, and types the lines
     ''' (code, qty) into its grid.</summary>
@@ -570,8 +552,7 @@ Public Class SalesJobTests
                    Dim q = Screens.OpenFrom(Of QUOTE)(m.QuotationToolStripMenuItem)
                    q.BtnCancel.PerformClick()
                    q.Txtcancbrcod.Text = "HO"
-                   q.TxtLno.Text = b.Billno
-                   Assert.False(Screens.Validate(q, "TxtLno_Validating"))
+                   Assert.False(Type(q.TxtLno, b.Billno))
                    q.txtUserID.Text = "ADMIN"
                    Ui.AnswerYes = True
                    Try
@@ -599,8 +580,7 @@ Public Class SalesJobTests
                    Dim c = Screens.OpenFrom(Of CreditNote)(m.SalesReturnToolStripMenuItem)
                    c.BtnCancel.PerformClick()
                    c.Txtcancbrcod.Text = "HO"
-                   c.TxtLno.Text = r.Billno
-                   Assert.False(Screens.Validate(c, "TxtLno_Validating"))
+                   Assert.False(Type(c.TxtLno, r.Billno))
                    Assert.Equal(16.0, Val(c.LblCancelAmt.Text))
                    c.txtUserID.Text = "ADMIN"
                    Ui.AnswerYes = True
@@ -627,14 +607,11 @@ Public Class SalesJobTests
                    Assert.True(Srv.fbUPDAquery(m_Constring, s, "", ""), s)
                    m.BillingToolStripMenuItem.PerformClick()
                    Dim b = m.MdiChildren.OfType(Of Billing)().Last()
-                   b.txtorderno.Text = "S2ORD7"
-                   Screens.Validate(b, "txtorderno_Validating")
+                   Type(b.txtorderno, "S2ORD7")
                    Assert.Equal("This order is billed under invoice No. " & no, Ui.LastMessage())
-                   b.TxtMob.Text = "5550171"
-                   Screens.Validate(b, "TxtMob_Validating")
+                   Type(b.TxtMob, "5550171")
                    Assert.Equal("C001", b.TxtCrCode.Text)
-                   b.TxtMob.Text = "5550172"
-                   Screens.Validate(b, "TxtMob_Validating")
+                   Type(b.TxtMob, "5550172")
                    Assert.Equal("S2 WALKIN", b.LblCrcode.Text)
                    Close()
                End Sub)
@@ -649,8 +626,7 @@ Public Class SalesJobTests
                    Dim no = BillFor("S2MV", "", "", "", "S2MVC")
                    m.BillingToolStripMenuItem.PerformClick()
                    Dim b = m.MdiChildren.OfType(Of Billing)().Last()
-                   b.TxtCrCode.Text = "S2MVC"
-                   Screens.Validate(b, "TxtCrCode_Validating")
+                   Type(b.TxtCrCode, "S2MVC")
                    b.BtnMovement.PerformClick()
                    b.TxtMpc.Text = "S2MV"
                    b.TxtMparty.Text = "S2MVC"
@@ -689,8 +665,7 @@ Public Class SalesJobTests
                    Dim p = Screens.OpenFrom(Of POSNEW)(m.POSBillingToolStripMenuItem)
                    p.CmdSrpay.PerformClick()
                    ' The scanned card carries four characters before the return's number.
-                   p.TxtSrpaycardno.Text = "SRN-" & r.Billno
-                   Screens.Validate(p, "TxtSrpaycardno_Validating")
+                   Type(p.TxtSrpaycardno, "SRN-" & r.Billno)
                    Assert.Equal(12.0, Val(p.TxtSrpaycardno.Tag))
                    ' The payment is saved before its slip goes to the printer, which a test machine may lack.
                    Try
@@ -699,8 +674,7 @@ Public Class SalesJobTests
                    End Try
                    Assert.Equal("12", Screens.Scalar("select sum(bp_amt) from billpay where bp_cod = 'SR' and bp_no = '" & r.Billno & "'"))
                    p.CmdSrpay.PerformClick()
-                   p.TxtSrpaycardno.Text = "SRN-" & r.Billno
-                   Screens.Validate(p, "TxtSrpaycardno_Validating")
+                   Type(p.TxtSrpaycardno, "SRN-" & r.Billno)
                    Assert.Equal(0.0, Val(p.TxtSrpaycardno.Tag))
                    Close()
                End Sub)
@@ -745,8 +719,7 @@ Public Class SalesJobTests
                    Next
                    m.BillingToolStripMenuItem.PerformClick()
                    Dim b = m.MdiChildren.OfType(Of Billing)().Last()
-                   b.TxtCrCode.Text = "C001"
-                   Screens.Validate(b, "TxtCrCode_Validating")
+                   Type(b.TxtCrCode, "C001")
                    Answer("9402")
                    b.BtnIndent.PerformClick()
                    Assert.Equal("S2CR", b.KtFlex1.get_TextMatrix(1, 1))
@@ -754,9 +727,7 @@ Public Class SalesJobTests
                    ' F5 on the line shows the rates the customer was billed the product at.
                    b.KtFlex1.Row = 1
                    Dim g = b.KtFlex1.Controls.OfType(Of DataGridView)().First()
-                   Dim k = Message.Create(g.Handle, &H100, New IntPtr(Keys.F5), IntPtr.Zero)
-                   If Not g.PreProcessMessage(k) Then g.WindowTarget.OnMessage(k)
-                   Application.DoEvents()
+                   Key(g, Keys.F5)
                    Dim r = CType(b.DgvRate.DataSource, DataTable).Select("BillNo = '" & no & "'").Single()
                    Assert.Equal(10.0, Val(CStr(r("Rate"))))
                    Close()

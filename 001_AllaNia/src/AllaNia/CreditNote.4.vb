@@ -10,6 +10,16 @@ Partial Public Class CreditNote
         If KtFlex1.Col >= 1 And Len(Trim(RnullS(KtFlex1.TextMatrix(KtFlex1.Row, 1)))) = 0 Then KtFlex1.Col = 1
     End Sub
 
+    Private Sub KtFlex1_KtValidate(ByVal sender As Object, ByVal e As System.EventArgs) Handles KtFlex1.KtValidate
+        ' As Billing's grid: a quantity shows the line's packs (Packdisplay totals the lines), an
+        ' edit right of the pack column totals them at once.
+        If KtFlex1.Col = 3 Then
+            Packdisplay()
+        ElseIf KtFlex1.Col > 4 Then
+            Calc_Total()
+        End If
+    End Sub
+
     Private Sub TxtCno_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtCno.TextChanged
 
     End Sub
