@@ -1,4 +1,3 @@
-Imports System.ComponentModel
 Imports allaNia
 
 ''' <summary>Inventory > Product Info (Pquery): a product's master and rates on its code.</summary>
@@ -9,20 +8,21 @@ Public Class ProductInfoTests
         Assert.True(Srv.fbUPDAquery(m_Constring, s, "", ""), s)
     End Sub
 
+    ''' <summary>Types text into box and leaves it with Tab; True when the box keeps the focus (its check refused).</summary>
+    Private Shared Function TypeIn(box As Control, text As String) As Boolean
+        box.Select()
+        box.Text = text
+        Return Leave(box)
+    End Function
+
     <Fact>
     Public Sub A_product_s_code_shows_its_name_and_rates_and_an_empty_code_is_held()
         Ui.Run(Sub()
                    Dim m = Admin()
                    Seed()
                    Dim f = OpenFrom(Of Pquery)(m.ProductInfoToolStripMenuItem)
-                   Dim e As New CancelEventArgs()
-                   f.txtcode.Text = ""
-                   Call_(f, "txtcode_Validating", f.txtcode, e)
-                   Assert.True(e.Cancel)
-                   f.txtcode.Text = "T15Q"
-                   e = New CancelEventArgs()
-                   Call_(f, "txtcode_Validating", f.txtcode, e)
-                   Assert.False(e.Cancel)
+                   Assert.True(TypeIn(f.txtcode, ""))
+                   Assert.False(TypeIn(f.txtcode, "T15Q"))
                    Assert.Equal("T15 QUERY INK", f.LblProduct.Text.Trim())
                    Assert.Equal(24.0, Val(f.txtmrp.Text))
                    Assert.Equal(18.0, Val(f.txtbyrate.Text))
@@ -46,18 +46,15 @@ Public Class ProductInfoTests
                        Assert.True(Srv.fbUPDAquery(m_Constring, s, "", ""), s)
                    Next
                    Dim f = OpenFrom(Of Pquery)(m.ProductInfoToolStripMenuItem)
-                   f.txtcode.Text = "T15Q"
-                   Call_(f, "txtcode_Validating", f.txtcode, New CancelEventArgs())
+                   TypeIn(f.txtcode, "T15Q")
                    Dim month = MonthName(m_Date.Month) & " " & m_Date.Year
-                   f.BtnRct.PerformClick()
+                   Click(f.BtnRct)
                    Dim r = CType(f.DgvRpt.DataSource, DataTable).Select("Month = '" & month & "'").Single()
                    Assert.Equal(180.0, Val(Replace(CStr(r("Purchase")), ",", "")))
-                   f.BtnSales.PerformClick()
+                   Click(f.BtnSales)
                    r = CType(f.DgvRpt.DataSource, DataTable).Select("Month = '" & month & "'").Single()
                    Assert.Equal(72.0, Val(Replace(CStr(r("Sales")), ",", "")))
-                   ' Clicking the button takes the focus from the code box first, as the mouse does.
-                   f.BtnPrint.Focus()
-                   f.BtnPrint.PerformClick()
+                   Click(f.BtnPrint)
                    Dim l = CType(GridSource(f), DataTable)
                    Assert.Equal(3.0, CDbl(l.Select("GrnNo = 'T15S1'").Single()("Issue")))
                    Assert.Equal(7.0, CDbl(l.Rows(l.Rows.Count - 1)("Balance")))
@@ -71,15 +68,16 @@ Public Class ProductInfoTests
                    Dim m = Admin()
                    Seed()
                    Dim Srv As New DBService.DBService With {.Url = m_URL}
+                   ' The other test's stock, GRN and bill of T15Q go with its bill lines, so that no stock is left that its movements don't explain.
                    For Each s In {"delete from saldet where sd_pc = 'T15Q'", "delete from salhead where sh_no in ('T15G1', 'T15G2')",
+                                  "delete from stomas where st_cod = 'T15Q'", "delete from rctdet where rd_pc = 'T15Q'",
                                   "insert into salhead (sh_no, sh_dt, sh_brcod, sh_amt, sh_flg) values ('T15G1', '2026-08-03', 'HO', 48, ''), ('T15G2', '2026-08-04', 'HO', 24, 'C')",
                                   "insert into saldet (sd_shid, sd_brcod, sd_no, sd_dt, sd_pc, sd_qty, sd_bun, sd_un, sd_amt, sd_lcost) select sh_id, 'HO', sh_no, sh_dt, 'T15Q', sh_amt / 24, 1, 1, sh_amt, 18 from salhead where sh_no in ('T15G1', 'T15G2')"}
                        Assert.True(Srv.fbUPDAquery(m_Constring, s, "", ""), s)
                    Next
                    Dim f = OpenFrom(Of Pquery)(m.ProductInfoToolStripMenuItem)
-                   f.txtcode.Text = "T15Q"
-                   Call_(f, "txtcode_Validating", f.txtcode, New CancelEventArgs())
-                   f.BtnGp.PerformClick()
+                   TypeIn(f.txtcode, "T15Q")
+                   Click(f.BtnGp)
                    Ui.Until(Function() f.DgvRpt.Rows.Count > 0)
                    Dim r = f.DgvRpt.Rows.Cast(Of DataGridViewRow)().Where(Function(x) Not x.IsNewRow).ToList()
                    Assert.Single(r)
