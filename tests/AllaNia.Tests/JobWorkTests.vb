@@ -148,6 +148,11 @@ Public Class JobWorkTests
                    T2.Cell(f.KtFlex1, 1, 3, "2")
                    T2.Cell(f.KtFlex1, 1, 5, "500")
                    Assert.Equal(1000.0, Val(f.Lbltot.Text))
+                   ' F8 on the line lists its stock and keeps its pack text in the grid's SPACK column.
+                   f.KtFlex1.Row = 1
+                   Key(f.KtFlex1.Controls.OfType(Of DataGridView)().First(), Keys.F8)
+                   Assert.True(f.DgStock.Rows.Count > 0)
+                   Assert.StartsWith("6 ", f.KtFlex1.get_TextMatrix(1, 16).Trim())
                    CloseAll()
                    m.RentalReturnToolStripMenuItem.PerformClick()
                    Dim r = m.MdiChildren.OfType(Of RentReturn)().Last()
