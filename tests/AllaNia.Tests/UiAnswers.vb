@@ -1,28 +1,9 @@
-Imports System.ComponentModel
 Imports System.Reflection
 
-''' <summary>What the area tests share: a form's private handlers, the screen a menu item opens,
+''' <summary>What the area tests share: keys, clicks and boxes left as a user does, the screen a menu item opens,
 ''' and the database read back through the program's own client.</summary>
 Public Module Screens
     Private Const Flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance
-
-    ''' <summary>Calls the form's handler name(sender, e).</summary>
-    Public Sub Handler(f As Object, name As String, sender As Object, e As EventArgs)
-        Dim m = f.GetType().GetMethod(name, Flags)
-        If m Is Nothing Then Throw New MissingMethodException(f.GetType().Name, name)
-        Try
-            m.Invoke(f, New Object() {sender, e})
-        Catch ex As TargetInvocationException
-            Throw ex.InnerException
-        End Try
-    End Sub
-
-    ''' <summary>Runs a Validating handler as leaving the box does; True when it keeps the focus.</summary>
-    Public Function Validate(f As Object, name As String, Optional sender As Object = Nothing) As Boolean
-        Dim e As New CancelEventArgs()
-        Handler(f, name, sender, e)
-        Return e.Cancel
-    End Function
 
     ''' <summary>Clicks the menu item and returns the screen of type T that it opened.</summary>
     Public Function OpenFrom(Of T As Form)(item As ToolStripMenuItem) As T
@@ -51,16 +32,6 @@ Public Module Screens
         Dim c As Object = If(g IsNot Nothing, g.GetValue(f), f.GetType().GetProperty("GridControl1", Flags).GetValue(f))
         Return c.GetType().GetProperty("DataSource").GetValue(c)
     End Function
-
-    ''' <summary>Adds a row to the table a grid is bound to, as if typed. Under Mono the grid does not
-    ''' show rows added to its table afterwards, so it is bound to the same table again.</summary>
-    Public Sub AddRow(g As DataGridView, ParamArray values() As Object)
-        Dim dt = CType(g.DataSource, DataTable)
-        dt.Rows.Add(values)
-        g.DataSource = Nothing
-        g.DataSource = dt
-        Application.DoEvents()
-    End Sub
 
     ''' <summary>Types text into a grid cell as a user does: the cell is made current, its editing box
     ''' gets the text and the grid commits the edit (EndEdit, as Enter does), raising its own events.</summary>

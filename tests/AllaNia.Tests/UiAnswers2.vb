@@ -1,17 +1,11 @@
 Imports System.Reflection
 Imports allaNia
 
-''' <summary>Small steps the voucher, book and statement tests share: a private handler of a form,
+''' <summary>Small steps the voucher, book and statement tests share: a private field of a form read,
 ''' a grid cell typed and committed the way the KtFlex grid commits it, and a query through the
 ''' program's own client.</summary>
 Friend Module T2
     Private Const Flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance
-
-    ''' <summary>Calls a form's (private) method or handler by name.</summary>
-    Function Call_(target As Object, name As String, ParamArray args() As Object) As Object
-        Dim m = target.GetType().GetMethods(Flags).First(Function(x) x.Name = name AndAlso x.GetParameters().Length = args.Length)
-        Return m.Invoke(target, args)
-    End Function
 
     ''' <summary>A form's private field.</summary>
     Function Field(target As Object, name As String) As Object
