@@ -94,8 +94,8 @@ Public Class VoucherJobTests
                    DrillDown(m, "V2CB", "60")
                    Ui.Until(Function() Ui.Open(Of Contravou)() IsNot Nothing AndAlso Ui.Open(Of Contravou)().Visible)
                    Dim c = Ui.Open(Of Contravou)()
-                   ' The number box sends itself a TAB to load the voucher; Mono's SendKeys hands it to the
-                   ' main window's active control, not to the box, so the user presses Tab (as on screen).
+                   ' The number box sends itself a TAB to load the voucher; under Xvfb with no window manager
+                   ' Mono finds no active window and drops SendKeys' keys, so the test presses Tab itself.
                    Ui.Until(Function() Val(c.Txtvou.Text) = vn, 10)
                    If c.Txtvou.Focused Then Leave(c.Txtvou)
                    Ui.Until(Function() c.KtFlex1.get_TextMatrix(1, 1) = "CASH", 10)
