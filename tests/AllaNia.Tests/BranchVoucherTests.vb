@@ -35,9 +35,7 @@ Public Class BranchVoucherTests
         Ui.Run(Sub()
                    Dim m = Admin()
                    Dim f = OpenFrom(Of BRRctvouXgrid)(m.branchwisereceiptvoucher)
-                   f.TxtCode.Select()
-                   f.TxtCode.Text = "CASH"
-                   Leave(f.TxtCode)
+                   TypeIn(f.TxtCode, "CASH")
                    f.Txtvou.Select()
                    Dim vn = Val(f.Txtvou.Text)
                    f.TxtBc.Text = "HO"
@@ -54,9 +52,7 @@ Public Class BranchVoucherTests
                    Assert.Equal(120.0, CDbl(led.Rows(1)("le_amt")))
                    Assert.Equal("S001", led.Rows(2)("le_cod").ToString())
                    Assert.Equal(80.0, CDbl(led.Rows(2)("le_amt")))
-                   f.Txtvou.Select()
-                   f.Txtvou.Text = vn.ToString()
-                   Leave(f.Txtvou)
+                   TypeIn(f.Txtvou, vn.ToString())
                    Dim back = CType(Field(f, "SpDt"), DataTable)
                    Assert.Equal(2, back.Rows.Count)
                    Assert.Equal("C001", back.Rows(0)("AcCode").ToString())
@@ -213,9 +209,7 @@ Public Class BranchVoucherTests
                    Dim m = Admin()
                    Account("T2QI", "T2 PDC IN 2", "CUA")
                    Dim f = OpenFrom(Of PDCIn)(m.PDCIN)
-                   f.TxtCode.Select()
-                   f.TxtCode.Text = "T2QI"
-                   Leave(f.TxtCode)
+                   TypeIn(f.TxtCode, "T2QI")
                    f.Txtvou.Select()
                    Dim vn = Val(f.Txtvou.Text)
                    Cell(f.KtFlex1, 1, 1, "C001")
@@ -247,12 +241,8 @@ Public Class BranchVoucherTests
                    Dim chq = "T2R" & DateTime.Now.Ticks Mod 100000
                    PostReceipt(New Date(2026, 11, 2), "C001", 515, chq, "T2RI")
                    Dim f = OpenFrom(Of PDCReal)(m.PDCRealisationToolStripMenuItem)
-                   f.TxtBank.Select()
-                   f.TxtBank.Text = "T2RB"
-                   Leave(f.TxtBank)
-                   f.TxtBc.Select()
-                   f.TxtBc.Text = "HO"
-                   Leave(f.TxtBc)
+                   TypeIn(f.TxtBank, "T2RB")
+                   TypeIn(f.TxtBc, "HO")
                    f.MskDtf.Value = New Date(2026, 4, 1)
                    f.MskDtt.Value = New Date(2027, 3, 31)
                    f.BtnOk.PerformClick()

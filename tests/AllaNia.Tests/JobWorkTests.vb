@@ -46,9 +46,7 @@ Public Class JobWorkTests
                    m.JobBillingToolStripMenuItem.PerformClick()
                    Dim b = m.MdiChildren.OfType(Of JOBBILL)().Last()
                    b.TxtRc.Text = "R01"
-                   b.TxtCrCode.Select()
-                   b.TxtCrCode.Text = "C001"
-                   Assert.False(Leave(b.TxtCrCode))
+                   Assert.False(TypeIn(b.TxtCrCode, "C001"))
                    b.CmdCust.PerformClick()
                    Dim row = b.DgvPend.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("JobNo").Value) = "JW2-B1")
                    ' A click on the row ticks it.
@@ -190,9 +188,7 @@ Public Class JobWorkTests
                    Dim stid = JobInward("JW2GOLD", 10)
                    m.JobOutwardToolStripMenuItem.PerformClick()
                    Dim f = m.MdiChildren.OfType(Of JOBOUTWARD)().Last()
-                   f.txtSupCode.Select()
-                   f.txtSupCode.Text = "C001"
-                   Assert.False(Leave(f.txtSupCode))
+                   Assert.False(TypeIn(f.txtSupCode, "C001"))
                    f.KtFlex1.Focus()
                    Application.DoEvents()
                    T2.Cell(f.KtFlex1, 1, 1, "JW2GOLD")
@@ -214,9 +210,7 @@ Public Class JobWorkTests
                    End Try
                    Assert.Equal(-4.0, CDbl(Q("select sum(st_qty) from jobstomas where st_typ = 'JO' and st_cod = 'JW2GOLD'").Rows(0)(0)))
                    ' The next outward's stock grid shows what is left of that inward.
-                   f.txtSupCode.Select()
-                   f.txtSupCode.Text = "C001"
-                   Assert.False(Leave(f.txtSupCode))
+                   Assert.False(TypeIn(f.txtSupCode, "C001"))
                    T2.Cell(f.KtFlex1, 1, 1, "JW2GOLD")
                    T2.Cell(f.KtFlex1, 1, 3, "1")
                    Assert.Equal(6.0, Val(f.DgStock.Rows.Cast(Of DataGridViewRow)().First(Function(r) CLng(Val(r.Cells("st_id").Value)) = stid).Cells("ST_QTY").Value))
@@ -234,12 +228,8 @@ Public Class JobWorkTests
                    Dim stid = JobInward("JW2BAR", 20)
                    m.ProductionToolStripMenuItem.PerformClick()
                    Dim f = m.MdiChildren.OfType(Of JOBCONVERSION)().Last()
-                   f.txtSupCode.Select()
-                   f.txtSupCode.Text = "C001"
-                   Assert.False(Leave(f.txtSupCode))
-                   f.TxtFromCode.Select()
-                   f.TxtFromCode.Text = "JW2BAR"
-                   Assert.False(Leave(f.TxtFromCode))
+                   Assert.False(TypeIn(f.txtSupCode, "C001"))
+                   Assert.False(TypeIn(f.TxtFromCode, "JW2BAR"))
                    f.KtFlex1.Focus()
                    Application.DoEvents()
                    T2.Cell(f.KtFlex1, 1, 1, "JW2RING")
@@ -299,13 +289,9 @@ Public Class JobWorkTests
                    Van("JW2SOAP", 30)
                    m.LocationIssueToolStripMenuItem.PerformClick()
                    Dim f = m.MdiChildren.OfType(Of Locissue)().Last()
-                   f.TxtCrCode.Select()
-                   f.TxtCrCode.Text = "JW2VAN"
-                   Assert.False(Leave(f.TxtCrCode))
+                   Assert.False(TypeIn(f.TxtCrCode, "JW2VAN"))
                    Assert.Equal("TOWN VAN", f.LblCrcode.Text)
-                   f.TxtRc.Select()
-                   f.TxtRc.Text = "R01"
-                   Assert.False(Leave(f.TxtRc))
+                   Assert.False(TypeIn(f.TxtRc, "R01"))
                    TypeCell(f.DgvItems, 0, "Code", "JW2SOAP")
                    TypeCell(f.DgvItems, 0, "Qty", "12")
                    Assert.Equal("SOAP JW2SOAP", CStr(f.DgvItems.Rows(0).Cells("Product").Value))
@@ -356,9 +342,7 @@ Public Class JobWorkTests
                    Assert.Equal(15.0, BranchStock("JW2TEA"))
                    m.LocationIssueToolStripMenuItem1.PerformClick()
                    Dim f = m.MdiChildren.OfType(Of LocReturn)().Last()
-                   f.TxtCrCode.Select()
-                   f.TxtCrCode.Text = "JW2VAN"
-                   Assert.False(Leave(f.TxtCrCode))
+                   Assert.False(TypeIn(f.TxtCrCode, "JW2VAN"))
                    Dim row = f.DgvRpt.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("Code").Value) = "JW2TEA")
                    Assert.Equal(5.0, Val(row.Cells("Rct_Qty").Value))
                    Assert.Equal(5.0, Val(row.Cells("Stock_Qty").Value))
@@ -478,9 +462,7 @@ Public Class JobWorkTests
                    ClickCell(f.Dgvdis, row.Index, row.Cells("BillNo").ColumnIndex)
                    ' The delivery men are suggested as name|code.
                    Assert.Contains("VINOD|JW2DM", f.TxtDespby.AutoCompleteCustomSource.Cast(Of String)())
-                   f.TxtDespby.Select()
-                   f.TxtDespby.Text = "VINOD|JW2DM"
-                   Assert.False(Leave(f.TxtDespby))
+                   Assert.False(TypeIn(f.TxtDespby, "VINOD|JW2DM"))
                    f.BtnUPdate.PerformClick()
                    Assert.Equal("VINOD", CStr(row.Cells("DispatchedBy").Value))
                    Dim h = Q("select sh_dmcod, sh_dispdt from salhead where sh_no = 'JW2D1'").Rows(0)

@@ -2,14 +2,6 @@ Imports allaNia
 
 ''' <summary>The account masters (issue 14) through the screens Mainform opens, logged in as ADMIN.</summary>
 Public Class MasterTests
-    ''' <summary>Types text into box (it takes the focus first) and leaves it with Tab, as a user does:
-    ''' True when the box keeps the focus (its check refused).</summary>
-    Private Shared Function TypeIn(box As Control, text As String) As Boolean
-        box.Select()
-        box.Text = text
-        Return Leave(box)
-    End Function
-
     <Fact>
     Public Sub A_salesman_is_saved_and_refills_when_its_code_is_entered_again()
         Ui.Run(Sub()

@@ -8,13 +8,6 @@ Public Class ProductInfoTests
         Assert.True(Srv.fbUPDAquery(m_Constring, s, "", ""), s)
     End Sub
 
-    ''' <summary>Types text into box and leaves it with Tab; True when the box keeps the focus (its check refused).</summary>
-    Private Shared Function TypeIn(box As Control, text As String) As Boolean
-        box.Select()
-        box.Text = text
-        Return Leave(box)
-    End Function
-
     <Fact>
     Public Sub A_product_s_code_shows_its_name_and_rates_and_an_empty_code_is_held()
         Ui.Run(Sub()

@@ -8,13 +8,6 @@ Public Class ProductTests
         Assert.True(Srv.fbUPDAquery(If(cons, m_Constring), sql, "QUERY_USER", "QUERY_PASSWORD"), sql)
     End Sub
 
-    ''' <summary>Types text into box and leaves it with Tab; True when the box keeps the focus (its check refused).</summary>
-    Private Shared Function TypeIn(box As Control, text As String) As Boolean
-        box.Select()
-        box.Text = text
-        Return Leave(box)
-    End Function
-
     ''' <summary>Types text into a grid cell as a user does: a click on the cell, the text in its editor, Tab.</summary>
     Private Shared Sub TypeAt(g As DataGridView, row As Integer, col As String, text As String)
         ClickCell(g, row, g.Columns(col).Index)

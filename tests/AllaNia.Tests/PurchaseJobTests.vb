@@ -18,9 +18,7 @@ Public Class PurchaseJobTests
     ''' soap at rate 8 through its DataLoader.</summary>
     Private Shared Function GrnOf(m As Mainform, billno As String, qty As Integer) As Purchase
         Dim f = OpenFrom(Of Purchase)(m.GRNEntryToolStripMenuItem)
-        f.txtSupCode.Select()
-        f.txtSupCode.Text = "PS2SUP"
-        Leave(f.txtSupCode)
+        TypeIn(f.txtSupCode, "PS2SUP")
         f.txtBillNo.Text = billno
         Dim t As New System.Windows.Forms.Timer With {.Interval = 200}
         AddHandler t.Tick, Sub()
@@ -68,9 +66,7 @@ Public Class PurchaseJobTests
                    f.Btnsave.PerformClick()
                    Assert.Equal(bill, Scalar("select trh_rn from trcthead where trh_vn = " & vn))
                    Assert.Equal(CStr(vn + 1), f.txtVouNo.Text)
-                   f.txtVouNo.Select()
-                   f.txtVouNo.Text = CStr(vn)
-                   Leave(f.txtVouNo)
+                   TypeIn(f.txtVouNo, CStr(vn))
                    Assert.Equal("PS2SUP", f.txtSupCode.Text)
                    Assert.Equal(bill, f.txtBillNo.Text)
                    Assert.Equal("PS2P1", f.KtFlex1.get_TextMatrix(1, 1))
@@ -123,9 +119,7 @@ Public Class PurchaseJobTests
             Assert.True(Srv.fbUPDAquery(m_Constring, s, "", ""), s)
         Next
         Dim f = OpenFrom(Of PurchaseReturn)(m.PurchaseReturnToolStripMenuItem)
-        f.txtSupCode.Select()
-        f.txtSupCode.Text = "PS2SUP"
-        Leave(f.txtSupCode)
+        TypeIn(f.txtSupCode, "PS2SUP")
         Cell(f.KtFlex1, 1, 1, "PS2P2")
         Assert.StartsWith("PS2 SHAMPOO", f.KtFlex1.get_TextMatrix(1, 2))
         Cell(f.KtFlex1, 1, 3, CStr(qty))
@@ -359,9 +353,7 @@ Public Class PurchaseJobTests
                    f.DgvPend.CurrentCell = p.Cells("VouNo")
                    ClickCell(f.DgvPend, p.Index, f.DgvPend.Columns("VouNo").Index, twice:=True)
                    f.cmbList.SelectedIndex = 1
-                   f.TxtCode.Select()
-                   f.TxtCode.Text = "PS2SUP"
-                   Leave(f.TxtCode)
+                   TypeIn(f.TxtCode, "PS2SUP")
                    ' The mail folder beside the program, where the indent is exported for mailing, and the
                    ' account the program sends from (Module1's m_Gmailac), as an installation has them.
                    IO.Directory.CreateDirectory(IO.Path.Combine(Application.StartupPath, "mail"))
@@ -403,9 +395,7 @@ Public Class PurchaseJobTests
                    Dim lvn = Scalar("select rh_levn from rcthead where rh_grn = '" & grn & "' and rh_brcod = 'HO'")
                    Dim f = OpenFrom(Of GRNCancel)(m.GrnCancel)
                    f.txtBranch.Text = "HO"
-                   f.TxtGrn.Select()
-                   f.TxtGrn.Text = grn
-                   Leave(f.TxtGrn)
+                   TypeIn(f.TxtGrn, grn)
                    Assert.Equal("PS2 SUPPLIER", f.LblSupplier.Text)
                    Ui.AnswerYes = True
                    Try
@@ -478,9 +468,7 @@ Public Class PurchaseJobTests
                    Next
                    Dim f = OpenFrom(Of PackChange)(m.PackChangeToolStripMenuItem)
                    f.txtBranch.Text = "HO"
-                   f.TxtPc.Select()
-                   f.TxtPc.Text = "PS2P5"
-                   Leave(f.TxtPc)
+                   TypeIn(f.TxtPc, "PS2P5")
                    Assert.Equal("PS2 SOAP BAR", f.LblProduct.Text)
                    f.TxtNewPack.Text = "12"
                    f.ChkRate.Checked = True
@@ -517,9 +505,7 @@ Public Class PurchaseJobTests
                        Assert.True(Srv.fbUPDAquery(m_Constring, s, "", ""), s)
                    Next
                    Dim f = OpenFrom(Of Minus)(m.MinusAdjustmentToolStripMenuItem)
-                   f.txtBranch.Select()
-                   f.txtBranch.Text = "HO"
-                   Leave(f.txtBranch)
+                   TypeIn(f.txtBranch, "HO")
                    Dim row = f.DgvMinus.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CStr(r.Cells("Code").Value) = "PS2P6")
                    Assert.Equal(-3.0, CDbl(row.Cells("Qty").Value))
                    Assert.Equal(5.0, CDbl(row.Cells("Stock").Value))
@@ -581,9 +567,7 @@ Public Class PurchaseJobTests
                        Assert.True(Srv.fbUPDAquery(m_Constring, s, "", ""), s)
                    Next
                    Dim f = OpenFrom(Of GlobalStock)(m.FirmwiseStock)
-                   f.TxtPc.Select()
-                   f.TxtPc.Text = "PS2P7"
-                   Leave(f.TxtPc)
+                   TypeIn(f.TxtPc, "PS2P7")
                    f.BtnOk.PerformClick()
                    Dim t = CType(f.DgvStock.DataSource, DataTable)
                    Dim r = t.Select("BranchCode = 'HO'").Single()
@@ -746,9 +730,7 @@ Public Class PurchaseJobTests
                    Next
                    Try
                        Dim f = OpenFrom(Of GlobalStock)(m.FirmwiseStock)
-                       f.TxtPc.Select()
-                       f.TxtPc.Text = "PS2P9"
-                       Leave(f.TxtPc)
+                       TypeIn(f.TxtPc, "PS2P9")
                        f.BtnOk.PerformClick()
                        ' The linked firm is this one again, so its stock is counted twice.
                        Assert.Equal(8.0, Val(f.LblTotal.Text))

@@ -100,9 +100,7 @@ Public Class PurchaseReportTests
                        "insert into promas (pm_cod, pm_nm, pm_un, pm_prt, pm_srt, pm_mrp, pm_puaccod) select 'PR2P0', 'PR2 BROOM', 1, 8, 10, 12, 'PR2PUR' where not exists (select 1 from promas where pm_cod = 'PR2P0')")
                    ' A GRN posted through GRN Entry, its line loaded through its DataLoader.
                    Dim g = OpenFrom(Of Purchase)(m.GRNEntryToolStripMenuItem)
-                   g.txtSupCode.Select()
-                   g.txtSupCode.Text = "PR2GSUP"
-                   Leave(g.txtSupCode)
+                   TypeIn(g.txtSupCode, "PR2GSUP")
                    g.txtBillNo.Text = "PR2-" & (Date.Now.Ticks Mod 100000000)
                    Dim tm As New System.Windows.Forms.Timer With {.Interval = 200}
                    AddHandler tm.Tick, Sub()

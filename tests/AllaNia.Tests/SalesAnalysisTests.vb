@@ -125,9 +125,7 @@ Public Class SalesAnalysisTests
         Ui.Run(Sub()
                    Dim m = Admin()
                    Dim f = OpenFrom(Of MthSalesNew)(m.ToolStripMthsale)
-                   f.TxtRc.Select()
-                   f.TxtRc.Text = "NOREP9"
-                   Assert.True(Leave(f.TxtRc))
+                   Assert.True(TypeIn(f.TxtRc, "NOREP9"))
                    f.TxtRc.Text = ""
                    Assert.False(Leave(f.TxtRc))
                    f.Close()

@@ -42,7 +42,7 @@ Public Class SalesJobTests
                    Dim before = Stock("S2POS")
                    Dim p = Screens.OpenFrom(Of POSNEW)(m.POSBillingToolStripMenuItem)
                    p.TxtRc.Text = "R01"
-                   Type(p.TxtPc, "S2POS")
+                   TypeIn(p.TxtPc, "S2POS")
                    Assert.Equal(20.0, Val(p.Lblnet.Text))
                    p.BtnPayCash.PerformClick()
                    p.TxtCashPaid2.Text = "20"
@@ -73,7 +73,7 @@ Public Class SalesJobTests
                    Next
                    Dim p = Screens.OpenFrom(Of POSNEW)(m.POSBillingToolStripMenuItem)
                    p.TxtRc.Text = "R01"
-                   Type(p.TxtPc, "S2TAX")
+                   TypeIn(p.TxtPc, "S2TAX")
                    p.BtnPayCash.PerformClick()
                    p.TxtCashPaid2.Text = Trim(p.Lblnet.Text)
                    Ui.CloseModalForms = True
@@ -102,7 +102,7 @@ Public Class SalesJobTests
                    Assert.True(Srv.fbUPDAquery(m_Constring, "update promas set pm_mrp = 0 where pm_cod = 'S2M0'", "", ""))
                    Dim p = Screens.OpenFrom(Of POSNEW)(m.POSBillingToolStripMenuItem)
                    ' Tab leaves the item box for the grid: the item goes into the bill.
-                   Type(p.TxtPc, "S2M0")
+                   TypeIn(p.TxtPc, "S2M0")
                    Assert.Equal(12.0, Val(p.Lblnet.Text))
                    p.BtnPayCash.PerformClick()
                    p.TxtCashPaid2.Text = "12"
@@ -140,8 +140,8 @@ Public Class SalesJobTests
                    Dim m = T2.Admin()
                    Product("S2QT", 15, 10)
                    Dim q = Screens.OpenFrom(Of QUOTE)(m.QuotationToolStripMenuItem)
-                   Type(q.TxtRc, "R01")
-                   Type(q.TxtCrCode, "C001")
+                   TypeIn(q.TxtRc, "R01")
+                   TypeIn(q.TxtCrCode, "C001")
                    T2.Cell(q.KtFlex1, 1, 1, "S2QT")
                    Assert.StartsWith("ITEM S2QT", q.KtFlex1.TextMatrix(1, 2))
                    T2.Cell(q.KtFlex1, 1, 3, "4")
@@ -184,7 +184,7 @@ Public Class SalesJobTests
                    Dim no = Bill("S2RT", 3, 10)
                    Dim before = Stock("S2RT")
                    Dim c = Screens.OpenFrom(Of CreditNote)(m.SalesReturnToolStripMenuItem)
-                   Type(c.TxtCrCode, "C001")
+                   TypeIn(c.TxtCrCode, "C001")
                    c.TxtRc.Text = "R01"
                    c.txtorderno.Text = no
                    c.BtnSrt.PerformClick()
@@ -225,7 +225,7 @@ Public Class SalesJobTests
                    Dim no = Transfer("S2TC", 5, 8)
                    Assert.Equal(before - 5, Stock("S2TC"))
                    Dim f = Screens.OpenFrom(Of Tfrcancel)(m.TransferCancelToolStripMenuItem)
-                   Assert.False(Type(f.TxtBillno, no))
+                   Assert.False(TypeIn(f.TxtBillno, no))
                    Assert.Equal("S2B S2 BRANCH", f.LblParty.Text)
                    Ui.AnswerYes = True
                    Try
@@ -247,9 +247,9 @@ Public Class SalesJobTests
                    Product("S2TP", 9, 30)
                    Dim no = Transfer("S2TP", 2, 9)
                    Dim f = Screens.OpenFrom(Of Tfrcopy)(m.TransferCopyToolStripMenuItem)
-                   Assert.True(Type(f.TxtBillno, "S2NONE"))
+                   Assert.True(TypeIn(f.TxtBillno, "S2NONE"))
                    Assert.Equal("Transfer not found", Ui.LastMessage())
-                   Assert.False(Type(f.TxtBillno, no))
+                   Assert.False(TypeIn(f.TxtBillno, no))
                    Assert.Equal(18.0, Val(f.LblAmt.Text))
                    f.BtnPrint.PerformClick()
                    Ui.Until(Function() Ui.Open(Of Rpt_Viewer)() IsNot Nothing)
@@ -268,7 +268,7 @@ Public Class SalesJobTests
                    Next
                    Dim before = CDbl(Screens.Scalar("select sum(p_pointamt * p_trn) from points where p_lmcod = 'S2L1'"))
                    Dim f = Screens.OpenFrom(Of Redeem)(m.RedeemPointToolStripMenuItem)
-                   Assert.False(Type(f.TxtMobile, "9000000216"))
+                   Assert.False(TypeIn(f.TxtMobile, "9000000216"))
                    Assert.Equal("S2 MEMBER", f.LblName.Text)
                    Assert.Equal(before, Val(f.LblBalance.Text))
                    f.TxtRc.Text = "R01"
@@ -351,8 +351,8 @@ Public Class SalesJobTests
                    Call New ClassBillingFn().UpdateOFFERBill(dc, msg)
                    Assert.True(dc.Billno <> "", msg)
                    Dim f = Screens.OpenFrom(Of DCtoInv)(m.DCToInvoiceToolStripMenuItem)
-                   Type(f.TxtCrCode, "C001")
-                   Type(f.TxtRc, "R01")
+                   TypeIn(f.TxtCrCode, "C001")
+                   TypeIn(f.TxtRc, "R01")
                    Click(f.CmdCust)
                    Dim pend = CType(f.DgvPend.DataSource, DataTable)
                    ' A click on the note's row ticks it.
@@ -384,7 +384,7 @@ Public Class SalesJobTests
                    Next
                    Dim p = Screens.OpenFrom(Of POSNEW)(m.POSBillingToolStripMenuItem)
                    p.TxtRc.Text = "R01"
-                   Type(p.TxtPc, "S2OF")
+                   TypeIn(p.TxtPc, "S2OF")
                    p.BtnPayCash.PerformClick()
                    Assert.Equal(45.0, Val(p.Lblnet.Text))
                    p.TxtCashPaid2.Text = "45"
@@ -401,21 +401,13 @@ Public Class SalesJobTests
                End Sub)
     End Sub
 
-    ''' <summary>Types text into box and leaves it with Tab, so its Validating runs; True when the box keeps the focus
-    ''' (its form's active control: after a message box no window has the focus under Xvfb).</summary>
-    Private Shared Function Type(box As Control, text As String) As Boolean
-        box.Select()
-        box.Text = text
-        Return Screens.Leave(box) OrElse box.FindForm().ActiveControl Is box
-    End Function
-
     ''' <summary>Opens Billing from its menu for salesman R01 and customer cus, and types the lines
     ''' (code, qty) into its grid.</summary>
     Private Shared Function BillingOf(m As Mainform, cus As String, ParamArray lines() As Object) As Billing
         m.BillingToolStripMenuItem.PerformClick()
         Dim b = m.MdiChildren.OfType(Of Billing)().Last()
         b.TxtRc.Text = "R01"
-        Type(b.TxtCrCode, cus)
+        TypeIn(b.TxtCrCode, cus)
         For i = 0 To lines.Length - 1 Step 2
             T2.Cell(b.KtFlex1, i \ 2 + 1, 1, CStr(lines(i)))
             T2.Cell(b.KtFlex1, i \ 2 + 1, 3, CStr(lines(i + 1)))
@@ -476,7 +468,7 @@ Public Class SalesJobTests
         Ui.Until(Function() c.IsDisposed)
         Dim p = Screens.OpenFrom(Of POSNEW)(m.POSBillingToolStripMenuItem)
         p.TxtRc.Text = "R01"
-        Type(p.TxtPc, code)
+        TypeIn(p.TxtPc, code)
         Return p
     End Function
 
@@ -489,7 +481,7 @@ Public Class SalesJobTests
                    Assert.Equal(25.0, Val(p.Lblnet.Text))
                    p.BtnPayOther.PerformClick()
                    p.BtnCredit.PerformClick()
-                   Type(p.TxtCreditCode, "C001")
+                   TypeIn(p.TxtCreditCode, "C001")
                    p.TxtCreditAmt.Focus()
                    Assert.Equal(25.0, Val(p.TxtCreditAmt.Text))
                    p.BtnCreditOk.PerformClick()
@@ -552,7 +544,7 @@ Public Class SalesJobTests
                    Dim q = Screens.OpenFrom(Of QUOTE)(m.QuotationToolStripMenuItem)
                    q.BtnCancel.PerformClick()
                    q.Txtcancbrcod.Text = "HO"
-                   Assert.False(Type(q.TxtLno, b.Billno))
+                   Assert.False(TypeIn(q.TxtLno, b.Billno))
                    q.txtUserID.Text = "ADMIN"
                    Ui.AnswerYes = True
                    Try
@@ -580,7 +572,7 @@ Public Class SalesJobTests
                    Dim c = Screens.OpenFrom(Of CreditNote)(m.SalesReturnToolStripMenuItem)
                    c.BtnCancel.PerformClick()
                    c.Txtcancbrcod.Text = "HO"
-                   Assert.False(Type(c.TxtLno, r.Billno))
+                   Assert.False(TypeIn(c.TxtLno, r.Billno))
                    Assert.Equal(16.0, Val(c.LblCancelAmt.Text))
                    c.txtUserID.Text = "ADMIN"
                    Ui.AnswerYes = True
@@ -607,11 +599,11 @@ Public Class SalesJobTests
                    Assert.True(Srv.fbUPDAquery(m_Constring, s, "", ""), s)
                    m.BillingToolStripMenuItem.PerformClick()
                    Dim b = m.MdiChildren.OfType(Of Billing)().Last()
-                   Type(b.txtorderno, "S2ORD7")
+                   TypeIn(b.txtorderno, "S2ORD7")
                    Assert.Equal("This order is billed under invoice No. " & no, Ui.LastMessage())
-                   Type(b.TxtMob, "5550171")
+                   TypeIn(b.TxtMob, "5550171")
                    Assert.Equal("C001", b.TxtCrCode.Text)
-                   Type(b.TxtMob, "5550172")
+                   TypeIn(b.TxtMob, "5550172")
                    Assert.Equal("S2 WALKIN", b.LblCrcode.Text)
                    Close()
                End Sub)
@@ -626,7 +618,7 @@ Public Class SalesJobTests
                    Dim no = BillFor("S2MV", "", "", "", "S2MVC")
                    m.BillingToolStripMenuItem.PerformClick()
                    Dim b = m.MdiChildren.OfType(Of Billing)().Last()
-                   Type(b.TxtCrCode, "S2MVC")
+                   TypeIn(b.TxtCrCode, "S2MVC")
                    b.BtnMovement.PerformClick()
                    b.TxtMpc.Text = "S2MV"
                    b.TxtMparty.Text = "S2MVC"
@@ -665,7 +657,7 @@ Public Class SalesJobTests
                    Dim p = Screens.OpenFrom(Of POSNEW)(m.POSBillingToolStripMenuItem)
                    p.CmdSrpay.PerformClick()
                    ' The scanned card carries four characters before the return's number.
-                   Type(p.TxtSrpaycardno, "SRN-" & r.Billno)
+                   TypeIn(p.TxtSrpaycardno, "SRN-" & r.Billno)
                    Assert.Equal(12.0, Val(p.TxtSrpaycardno.Tag))
                    ' The payment is saved before its slip goes to the printer, which a test machine may lack.
                    Try
@@ -674,7 +666,7 @@ Public Class SalesJobTests
                    End Try
                    Assert.Equal("12", Screens.Scalar("select sum(bp_amt) from billpay where bp_cod = 'SR' and bp_no = '" & r.Billno & "'"))
                    p.CmdSrpay.PerformClick()
-                   Type(p.TxtSrpaycardno, "SRN-" & r.Billno)
+                   TypeIn(p.TxtSrpaycardno, "SRN-" & r.Billno)
                    Assert.Equal(0.0, Val(p.TxtSrpaycardno.Tag))
                    Close()
                End Sub)
@@ -719,7 +711,7 @@ Public Class SalesJobTests
                    Next
                    m.BillingToolStripMenuItem.PerformClick()
                    Dim b = m.MdiChildren.OfType(Of Billing)().Last()
-                   Type(b.TxtCrCode, "C001")
+                   TypeIn(b.TxtCrCode, "C001")
                    Answer("9402")
                    b.BtnIndent.PerformClick()
                    Assert.Equal("S2CR", b.KtFlex1.get_TextMatrix(1, 1))

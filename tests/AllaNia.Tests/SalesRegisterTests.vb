@@ -58,9 +58,7 @@ Public Class SalesRegisterTests
         Dim no = Trim(CStr(Bill(m, 0, "C001", 2)("sh_no")))
         Dim last = CLng(Q("select coalesce(max(sh_id), 0) from srethead").Rows(0)(0))
         Dim c = OpenFrom(Of CreditNote)(m.SalesReturnToolStripMenuItem)
-        c.TxtCrCode.Select()
-        c.TxtCrCode.Text = "C001"
-        Leave(c.TxtCrCode)
+        TypeIn(c.TxtCrCode, "C001")
         c.txtorderno.Text = no
         c.BtnSrt.PerformClick()
         Cell(c.KtFlex1, 1, 3, "1")
@@ -182,9 +180,7 @@ Public Class SalesRegisterTests
                    Dim m = Admin()
                    Dim no = Trim(CStr(Bill(m, 0, "C001", 2)("sh_no")))
                    Dim c = OpenFrom(Of Billcancel)(m.BillCancelToolStripMenuItem)
-                   c.TxtBillno.Select()
-                   c.TxtBillno.Text = no
-                   Assert.False(Leave(c.TxtBillno))
+                   Assert.False(TypeIn(c.TxtBillno, no))
                    Ui.AnswerYes = True
                    Try
                        c.BtnCancelOk.PerformClick()
@@ -289,9 +285,7 @@ Public Class SalesRegisterTests
         Ui.Run(Sub()
                    Dim m = Admin()
                    Dim f = OpenFrom(Of DcRegister)(m.DCRegisterToolStripMenuItem)
-                   f.txtBc.Select()
-                   f.txtBc.Text = "RGX"
-                   Assert.True(Leave(f.txtBc))
+                   Assert.True(TypeIn(f.txtBc, "RGX"))
                    f.txtBc.Text = "HO"
                    Assert.False(Leave(f.txtBc))
                    f.Close()

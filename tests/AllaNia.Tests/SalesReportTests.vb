@@ -61,9 +61,7 @@ Public Class SalesReportTests
         Ui.Run(Sub()
                    Dim m = Admin()
                    Dim f = OpenFrom(Of GpBil)(m.BillWiseGPToolStripMenuItem)
-                   f.TxtRc.Select()
-                   f.TxtRc.Text = "NOREP9"
-                   Assert.True(Leave(f.TxtRc))
+                   Assert.True(TypeIn(f.TxtRc, "NOREP9"))
                    f.TxtRc.Text = ""
                    Assert.False(Leave(f.TxtRc))
                    f.Close()

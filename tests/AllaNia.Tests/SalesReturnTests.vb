@@ -61,8 +61,8 @@ Public Class SalesReturnTests
                    Dim no = DcNote("S3DR", 12, 3)
                    Assert.Equal(was - 3, Stock("S3DR"))
                    Dim f = Screens.OpenFrom(Of DCReturn)(m.DCReturnToolStripMenuItem)
-                   Assert.False(Type(f.TxtCrCode, "C001"))
-                   Type(f.TxtRc, "R01")
+                   Assert.False(TypeIn(f.TxtCrCode, "C001"))
+                   TypeIn(f.TxtRc, "R01")
                    Click(f.CmdCust)
                    Dim pend = CType(f.DgvPend.DataSource, DataTable)
                    ' A click on the note's row ticks it.
@@ -108,7 +108,7 @@ Public Class SalesReturnTests
                    Call New ClassBillingFn().UpdateOFFERBill(bill, msg)
                    Assert.True(bill.Billno <> "", msg)
                    Dim f = Screens.OpenFrom(Of BillEdit)(m.BillEditToolStripMenuItem)
-                   Assert.False(Type(f.TxtBillno, bill.Billno))
+                   Assert.False(TypeIn(f.TxtBillno, bill.Billno))
                    Assert.Equal("S3BE", f.KtFlex1.TextMatrix(1, 1))
                    Assert.Equal(2.0, Val(f.KtFlex1.TextMatrix(1, 3)))
                    ' The line's code is entered again (its stock is shown), then the new qty.
@@ -132,23 +132,16 @@ Public Class SalesReturnTests
         Ui.Run(Sub()
                    Dim m = T2.Admin()
                    Dim f = Screens.OpenFrom(Of BillEdit)(m.BillEditToolStripMenuItem)
-                   Assert.True(Type(f.TxtBillno, "S3NOBILL"))
+                   Assert.True(TypeIn(f.TxtBillno, "S3NOBILL"))
                    Assert.Equal("", Trim(f.KtFlex1.TextMatrix(1, 1)))
                    Close()
                End Sub)
     End Sub
 
-    ''' <summary>Types text into box and leaves it with Tab, so its Validating runs; True when the box keeps the focus.</summary>
-    Private Shared Function Type(box As Control, text As String) As Boolean
-        box.Select()
-        box.Text = text
-        Return Screens.Leave(box)
-    End Function
-
     ''' <summary>Sales Return c of bill no to C001: its lines recalled with the bill button, qty typed
     ''' into the first line, saved with the print button.</summary>
     Private Shared Sub ReturnOf(c As CreditNote, no As String, qty As Integer)
-        Type(c.TxtCrCode, "C001")
+        TypeIn(c.TxtCrCode, "C001")
         c.TxtRc.Text = "R01"
         c.txtorderno.Text = no
         c.BtnSrt.PerformClick()

@@ -60,6 +60,14 @@ Public Module Screens
         Return box.Focused OrElse box.FindForm()?.ActiveControl Is box
     End Function
 
+    ''' <summary>Types text into box as a user does (the box takes the focus, its text is replaced) and
+    ''' leaves it with Tab (Leave): True when the box keeps the focus.</summary>
+    Public Function TypeIn(box As Control, text As String) As Boolean
+        box.Select()
+        box.Text = text
+        Return Leave(box)
+    End Function
+
     ''' <summary>A left click (two when twice) at (x, y) of c as the window receives it from the
     ''' mouse, the pointer moved there first: the focus moves to c on the button's way down, which
     ''' runs the Validating of the box it leaves, and Mono clicks only when that let it go.</summary>

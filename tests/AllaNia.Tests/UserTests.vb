@@ -2,14 +2,6 @@ Imports allaNia
 
 ''' <summary>Users, rights and settings (issue 26) through the screens Mainform opens.</summary>
 Public Class UserTests
-    ''' <summary>Types text into box (it takes the focus first) and leaves it with Tab, as a user does:
-    ''' True when the box keeps the focus (its check refused).</summary>
-    Private Shared Function TypeIn(box As Control, text As String) As Boolean
-        box.Select()
-        box.Text = text
-        Return Leave(box)
-    End Function
-
     Private Shared Sub Exec(sql As String)
         Dim Srv As New DBService.DBService With {.Url = m_URL}
         Assert.True(Srv.fbUPDAquery(m_Constring, sql, "QUERY_USER", "QUERY_PASSWORD"), sql)

@@ -54,12 +54,8 @@ Public Class VoucherJobTests
         Ui.Run(Sub()
                    Dim m = Admin()
                    Dim f = OpenFrom(Of Paymentvoucher)(m.Payment_Voucher)
-                   f.TxtCode.Select()
-                   f.TxtCode.Text = "S001"
-                   Assert.True(Leave(f.TxtCode))
-                   f.TxtCode.Select()
-                   f.TxtCode.Text = "BANK1"
-                   Assert.False(Leave(f.TxtCode))
+                   Assert.True(TypeIn(f.TxtCode, "S001"))
+                   Assert.False(TypeIn(f.TxtCode, "BANK1"))
                    Assert.Equal("CITY BANK", f.LblCabank.Text.Trim())
                    f.Close()
                End Sub)
@@ -161,9 +157,7 @@ Public Class VoucherJobTests
                    Dim f = OpenFrom(Of Purchasevoucher)(m.Purchase_Voucher)
                    f.Txtvou.Select()
                    Dim vn = Val(f.Txtvou.Text)
-                   f.TxtCode.Select()
-                   f.TxtCode.Text = "S001"
-                   Assert.False(Leave(f.TxtCode))
+                   Assert.False(TypeIn(f.TxtCode, "S001"))
                    f.TxtRem.Text = "PB-17"
                    Cell(f.KtFlex1, 1, 1, "V2PU")
                    Cell(f.KtFlex1, 1, 5, "640")
@@ -190,9 +184,7 @@ Public Class VoucherJobTests
                    Dim f = OpenFrom(Of PurchaseReturnvoucher)(m.Purchase_Return)
                    f.Txtvou.Select()
                    Dim vn = Val(f.Txtvou.Text)
-                   f.TxtCode.Select()
-                   f.TxtCode.Text = "S001"
-                   Assert.False(Leave(f.TxtCode))
+                   Assert.False(TypeIn(f.TxtCode, "S001"))
                    Cell(f.KtFlex1, 1, 1, "V2PU")
                    Cell(f.KtFlex1, 1, 5, "90")
                    f.CmdSave.PerformClick()
@@ -219,14 +211,10 @@ Public Class VoucherJobTests
                    Dim m = Admin()
                    Dim f = OpenFrom(Of BRRctvouAdvXgrid)(m.ReceiptVocuherAdvanced)
                    Assert.True(f.CmdSave.Enabled)
-                   f.TxtCode.Select()
-                   f.TxtCode.Text = "CASH"
-                   Leave(f.TxtCode)
+                   TypeIn(f.TxtCode, "CASH")
                    f.Txtvou.Select()
                    Dim vn = Val(f.Txtvou.Text)
-                   f.TxtBc.Select()
-                   f.TxtBc.Text = "HO"
-                   Leave(f.TxtBc)
+                   TypeIn(f.TxtBc, "HO")
                    GridLine(f.GridControl2, "C001", "CrAmount", "415")
                    f.CmdSave.PerformClick()
                    Dim t = Lines("50", vn)
@@ -243,14 +231,10 @@ Public Class VoucherJobTests
                    Dim m = Admin()
                    Dim f = OpenFrom(Of BRPayvouAdvXgrid)(m.PaymentvoucherADV)
                    Assert.True(f.CmdSave.Enabled)
-                   f.TxtCode.Select()
-                   f.TxtCode.Text = "BANK1"
-                   Leave(f.TxtCode)
+                   TypeIn(f.TxtCode, "BANK1")
                    f.Txtvou.Select()
                    Dim vn = Val(f.Txtvou.Text)
-                   f.TxtBc.Select()
-                   f.TxtBc.Text = "HO"
-                   Leave(f.TxtBc)
+                   TypeIn(f.TxtBc, "HO")
                    GridLine(f.GridControl2, "S001", "DrAmount", "235")
                    f.CmdSave.PerformClick()
                    Dim t = Lines("55", vn)
@@ -282,9 +266,7 @@ Public Class VoucherJobTests
     ''' <summary>Opens the ledger of code and presses Enter on its last line of voucher type vtyp.</summary>
     Private Shared Sub DrillDown(m As Mainform, code As String, vtyp As String)
         Dim f = OpenFrom(Of LedgerNew)(m.Ledger)
-        f.TxtCode.Select()
-        f.TxtCode.Text = code
-        Leave(f.TxtCode)
+        TypeIn(f.TxtCode, code)
         f.txtBc.Text = "HO"
         Leave(f.txtBc)
         f.MskDtf.Value = New Date(2026, 4, 1)
@@ -346,12 +328,8 @@ Public Class VoucherJobTests
                    f.TxtVou.Select()
                    Dim vn = Val(f.TxtVou.Text)
                    Leave(f.TxtVou)
-                   f.txtcode.Select()
-                   f.txtcode.Text = "C001"
-                   Leave(f.txtcode)
-                   f.txtBc.Select()
-                   f.txtBc.Text = "HO"
-                   Leave(f.txtBc)
+                   TypeIn(f.txtcode, "C001")
+                   TypeIn(f.txtBc, "HO")
                    NoteLines(f.DgvVehicle, "V2SA", 75, "V2SB", 25)
                    f.CmdSave.PerformClick()
                    Dim t = Lines("OC", vn)
@@ -373,12 +351,8 @@ Public Class VoucherJobTests
                    f.TxtVou.Select()
                    Dim vn = Val(f.TxtVou.Text)
                    Leave(f.TxtVou)
-                   f.txtcode.Select()
-                   f.txtcode.Text = "S001"
-                   Leave(f.txtcode)
-                   f.txtBc.Select()
-                   f.txtBc.Text = "HO"
-                   Leave(f.txtBc)
+                   TypeIn(f.txtcode, "S001")
+                   TypeIn(f.txtBc, "HO")
                    NoteLines(f.DgvVehicle, "V2PU", 65, "V2PV", 15)
                    f.CmdSave.PerformClick()
                    Dim t = Lines("OD", vn)
@@ -445,9 +419,7 @@ Public Class PdcOutTests
         Dim f = OpenFrom(Of PDCOUT)(m.pdcout)
         f.Txtvou.Select()
         Dim vn = Val(f.Txtvou.Text)
-        f.TxtCode.Select()
-        f.TxtCode.Text = "V2OP"
-        Leave(f.TxtCode)
+        TypeIn(f.TxtCode, "V2OP")
         Cell(f.KtFlex1, 1, 1, "S001")
         Cell(f.KtFlex1, 1, 3, chq)
         Cell(f.KtFlex1, 1, 4, Format(m_Date.AddDays(20), "dd/MM/yyyy"))
@@ -502,9 +474,7 @@ Public Class PdcOutTests
                    Issue(m, chq, 185)
                    Dim f = OpenFrom(Of PDCReal)(m.PDCRealisationToolStripMenuItem)
                    f.OptOut.Checked = True
-                   f.TxtBank.Select()
-                   f.TxtBank.Text = "V2OB"
-                   Leave(f.TxtBank)
+                   TypeIn(f.TxtBank, "V2OB")
                    f.TxtBc.Text = "HO"
                    Leave(f.TxtBc)
                    f.MskDtf.Value = New Date(2026, 4, 1)
@@ -575,12 +545,8 @@ Public Class UnAdjRctTests
         Ui.Run(Sub()
                    Dim m = Admin()
                    Dim f = OpenFrom(Of UnAdjRct)(m.UnadjustedReceiptToolStripMenuItem)
-                   f.TxtCode.Select()
-                   f.TxtCode.Text = "V2NOSUCH"
-                   Assert.True(Leave(f.TxtCode))
-                   f.TxtCode.Select()
-                   f.TxtCode.Text = "C001"
-                   Assert.False(Leave(f.TxtCode))
+                   Assert.True(TypeIn(f.TxtCode, "V2NOSUCH"))
+                   Assert.False(TypeIn(f.TxtCode, "C001"))
                    Assert.StartsWith("ALPHA STORES", f.LblAcnm.Text)
                    f.Close()
                End Sub)

@@ -25,9 +25,7 @@ Public Class VoucherTests
                    Assert.Equal("2", led.Rows(1)("le_tc").ToString().Trim())
                    Assert.Equal(250.0, CDbl(led.Rows(1)("le_amt")))
                    Assert.Equal("T2 JOURNAL", Q("select na_nar from nar where na_vtyp='05' and na_vn=" & vn).Rows(0)(0).ToString())
-                   f.Txtvou.Select()
-                   f.Txtvou.Text = vn.ToString()
-                   Leave(f.Txtvou)
+                   TypeIn(f.Txtvou, vn.ToString())
                    Assert.Equal("BANK1", f.KtFlex1.get_TextMatrix(1, 1))
                    Assert.Equal("CASH", f.KtFlex1.get_TextMatrix(2, 1))
                    Assert.Equal(250.0, Val(f.KtFlex1.get_TextMatrix(2, 5)))
@@ -134,9 +132,7 @@ Public Class VoucherTests
                    Dim m = Admin()
                    Dim vn = PostJv(m_Date, "T2 CHEQUE", "BANK1", "0", "315", "CASH", "315", "0")
                    Dim f = OpenFrom(Of ChequeReal)(m.Cheque_clearing_entry)
-                   f.TxtCode.Select()
-                   f.TxtCode.Text = "BANK1"
-                   Leave(f.TxtCode)
+                   TypeIn(f.TxtCode, "BANK1")
                    f.CmbOpt.SelectedIndex = 1
                    f.CmdShow.PerformClick()
                    Dim r = f.DgvChq.Rows.Cast(Of DataGridViewRow)().SingleOrDefault(Function(x) CStr(x.Cells("VouNo").Value) = "05 " & vn)
