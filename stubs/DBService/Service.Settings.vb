@@ -119,14 +119,15 @@ Partial Public Class DBService
         End Using
     End Function
 
-    ''' <summary>The transaction tables (with their date columns) that LEDGERCLOSING empties up to its date.</summary>
+    ''' <summary>The transaction tables (with their date columns, or their head's date for lines that have none) that LEDGERCLOSING empties up to its date.</summary>
     Private Shared ReadOnly ClosedTables As String()() = {
         New String() {"salhead", "sh_dt"}, New String() {"saldet", "sd_dt"}, New String() {"rcthead", "rh_dt"}, New String() {"rctdet", "rd_dt"},
         New String() {"adjdet", "ad_dt"}, New String() {"adjhead", "ah_dt"}, New String() {"cashierhead", "ca_dt"}, New String() {"col", "co_dt"},
-        New String() {"credit", "cr_dt"}, New String() {"jobinwarddet", "jd_dt"}, New String() {"jobinwardhead", "jh_dt"},
-        New String() {"joboutwarddet", "jod_dt"}, New String() {"joboutwardhead", "joh_dt"}, New String() {"jobproductiondet", "jpd_dt"},
+        New String() {"credit", "cr_dt"}, New String() {"jobinwarddet", "(select jh_bdt from jobinwardhead where jh_id = jd_hid)"},
+        New String() {"jobinwardhead", "jh_bdt"}, New String() {"joboutwarddet", "(select joh_dt from joboutwardhead where joh_id = jod_hid)"},
+        New String() {"joboutwardhead", "joh_dt"}, New String() {"jobproductiondet", "(select jph_dt from jobproductionhead where jph_id = jpd_hid)"},
         New String() {"jobproductionhead", "jph_dt"}, New String() {"pretdet", "rd_dt"}, New String() {"prethead", "rh_dt"},
-        New String() {"rentsaldet", "rd_dt"}, New String() {"rentsalhead", "rh_dt"}, New String() {"sretdet", "sd_dt"},
+        New String() {"rentsaldet", "(select rh_dt from rentsalhead where rh_id = rd_hid)"}, New String() {"rentsalhead", "rh_dt"}, New String() {"sretdet", "sd_dt"},
         New String() {"srethead", "sh_dt"}, New String() {"tfrdet", "sd_dt"}, New String() {"tfrhead", "sh_dt"}}
 
     ''' <summary>A text column's value, "" for NULL.</summary>
