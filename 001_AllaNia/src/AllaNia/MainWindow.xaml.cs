@@ -66,7 +66,7 @@ namespace AllaNia
         /// Screens over the board that offer no close path of their own, each in the host that
         /// closes it (its close button, or Esc for the topmost).
         /// </summary>
-        private readonly Dictionary<UserControl, Grid> _hosts = new Dictionary<UserControl, Grid>();
+        private readonly Dictionary<UserControl, DockPanel> _hosts = new Dictionary<UserControl, DockPanel>();
         private readonly List<UserNote> _notes = new List<UserNote>();
         private Transform _paletteTransform;
         /// <summary>
@@ -253,8 +253,8 @@ namespace AllaNia
             _toolBox.SmartEraserToolSelected += () => SetEditingMode(InkCanvasEditingMode.EraseByStroke);
             _toolBox.EraserSizeSelectedEventHandler += () =>
                 inkCanvas.EraserShape = new EllipseStylusShape(AppSettingsModel.SelectedEraserSize, AppSettingsModel.SelectedEraserSize);
-            _toolBox.ShapesToolSelected += () => SetEditingMode(InkCanvasEditingMode.Ink);
-            _toolBox.ShapeChangedEventHandler += () => SetEditingMode(InkCanvasEditingMode.Ink);
+            _toolBox.ShapesToolSelected += SelectShapes;
+            _toolBox.ShapeChangedEventHandler += SelectShapes;
             _toolBox.ClearDrawingsEventHandler += ClearDrawings;
             _toolBox.UndoDrawingEventHandler += Undo;
             _toolBox.RedoDrawingEventHandler += Redo;
@@ -336,6 +336,9 @@ namespace AllaNia
                 if (!activities.Any())
                     continue;
                 var button = new ExtrasButtonControl(extra) { Width = 44, Height = 44, Margin = new Thickness(2), Cursor = Cursors.Hand, Background = Brushes.Transparent };
+                // The press is the button's: left to the unpinned toolbox, it starts the toolbox's
+                // drag, which takes the mouse, and the release never reaches the button.
+                button.MouseLeftButtonDown += (s, e) => e.Handled = true;
                 button.MouseLeftButtonUp += (s, e) => OpenActivities(activities, activities.First());
                 _toolBox.AddExtraSuppliesButton(button);
             }
@@ -449,6 +452,16 @@ namespace AllaNia
         private void SetEditingMode(InkCanvasEditingMode mode)
         {
             inkCanvas.EditingMode = mode;
+        }
+
+        /// <summary>
+        /// Pressing shapes, or picking a shape, draws shapes again after another tool (the pointer
+        /// leaves the mode at Default, and an open shapes box does not set it back).
+        /// </summary>
+        private void SelectShapes()
+        {
+            TmpToolMode = ToolMode.Shapes;
+            SetEditingMode(InkCanvasEditingMode.Ink);
         }
 
         private void SelectPen()
@@ -669,7 +682,7 @@ namespace AllaNia
             foreach (var question in _book.BookQuestions.Where(x => x.Page == pageNo))
             {
                 var info = new QuestionInfo(question);
-                info.MouseLeftButtonUp += (s, e) => OpenQuestion(question);
+                info.MouseLeftButtonUp += (s, e) => OpenQuestion(question, info.TranslatePoint(new Point(), grdUstKatman));
                 PlaceOnPage(info, offsetX + question.QuestionPositionLeft * coefficient, question.QuestionPositionTop * coefficient);
 
                 foreach (var gap in question.GapFillingItems ?? new List<GapFillingItemModel>())
@@ -787,7 +800,9 @@ namespace AllaNia
         /// <summary>
         /// Shows a screen over the board. A screen that offers no close path of its own (no close
         /// button or closing event) is shown with hostCloses: it stands in a host with a close
-        /// button in its top right corner, and Esc closes the topmost such screen.
+        /// button at the top of a strip on its right, outside the screen (a native window that a
+        /// screen hosts, a Flash player or a browser, is drawn over everything in its area), and
+        /// Esc closes the topmost such screen.
         /// </summary>
         private void ShowOver(UserControl userControl, bool hostCloses = false)
         {
@@ -806,9 +821,10 @@ namespace AllaNia
                 VerticalAlignment = VerticalAlignment.Top
             };
             close.Click += (s, e) => CloseOver(userControl);
-            var host = new Grid();
-            host.Children.Add(userControl);
+            var host = new DockPanel();
+            DockPanel.SetDock(close, Dock.Right);
             host.Children.Add(close);
+            host.Children.Add(userControl);
             _hosts[userControl] = host;
             grdUstKatman.Children.Add(host);
         }
@@ -981,9 +997,11 @@ namespace AllaNia
 
         /// <summary>
         /// Opens a question of the page by its kind: the root question, an open-ended or written
-        /// answer, a gap-filling exercise, or the answer key with the solution.
+        /// answer, a gap-filling exercise, or the answer key with the solution. The written answer's
+        /// and the gap-filling exercise's magnifier stands on the question's icon (at), where the
+        /// toolbox leaves it free.
         /// </summary>
-        private void OpenQuestion(Question question)
+        private void OpenQuestion(Question question, Point at)
         {
             try
             {
@@ -1000,10 +1018,12 @@ namespace AllaNia
                         ShowOver(new OpenEndAnswer(question) { Answer = question.Answer }, true);
                         return;
                     case QuestionType.YaziliSorulari:
-                        ShowOver(new DrawQuestionArea(question.Answer, question.QuestionNo, question.TestId, question.QuestionId, question.Page.ToString()), true);
+                        ShowOver(new DrawQuestionArea(question.Answer, question.QuestionNo, question.TestId, question.QuestionId, question.Page.ToString())
+                            { Margin = new Thickness(at.X, at.Y, 0, 0) }, true);
                         return;
                     case QuestionType.BoslukDoldurma:
-                        ShowOver(new GapFillingExercise(question.Answer, question.QuestionNo, question.TestId, question.QuestionId, question.Page.ToString()), true);
+                        ShowOver(new GapFillingExercise(question.Answer, question.QuestionNo, question.TestId, question.QuestionId, question.Page.ToString())
+                            { Margin = new Thickness(at.X, at.Y, 0, 0) }, true);
                         return;
                 }
 
@@ -1215,7 +1235,8 @@ namespace AllaNia
             if (dialog.ShowDialog() == true && _presentation != null)
             {
                 _presentation.SourceIds = _presentationSources.ToList();
-                Presentation.Presentation.SavePresentation(_presentation);
+                if (!Presentation.Presentation.SavePresentation(_presentation))
+                    CommonService.ShowError("Sunum kaydedilemedi: kayıtlı sunumlar arasında bulunamadı.", "Hata", "MW", MessageBoxButton.OK, MessageBoxImage.Exclamation);
             }
             CommonService.BookMode = BookModes.Normal;
             _presentation = null;

@@ -1,5 +1,6 @@
 using System.Windows;
 using AllaNia.Core.Enums;
+using AllaNia.Core.Models;
 using AllaNia.Core.UserControls;
 using LeftRightAlignment = System.Windows.Forms.LeftRightAlignment;
 
@@ -29,8 +30,17 @@ namespace AllaNia
             EraserToolSelected?.Invoke();
         }
 
+        /// <summary>
+        /// With two pages shown the user picks the note's page; with one, the note goes to it (the
+        /// page box's second page would be empty, with no page behind it).
+        /// </summary>
         private void btnAddNote_Click(object sender, RoutedEventArgs e)
         {
+            if (AppSettingsModel.CurrentAndNextPage?.Item2 == null)
+            {
+                AddNoteEventHandler?.Invoke(MainWindow.TmpPageNo);
+                return;
+            }
             OpenSelectPageBox(btnSubBoxAddNote.PointToScreen(new Point(0, 0)), LeftRightAlignment.Right);
         }
 
