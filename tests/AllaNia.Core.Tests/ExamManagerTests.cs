@@ -19,6 +19,8 @@ namespace AllaNia.Core.Tests
             ExamManager.Exams.Clear();
 
             var first = ExamManager.AddExam("Deneme 1", "5. Sınıf");
+            // An exam's file is named by the millisecond it is made in, as a user makes one at a time.
+            System.Threading.Thread.Sleep(2);
             var second = ExamManager.AddExam("Deneme 2", "5. Sınıf");
             File.WriteAllLines(folder + second.ExamFile, new[] { "1;42;300;120;B", "2;43;300;140;D" }, Encoding.Default);
             ExamManager.DeleteExam(first.Id);
