@@ -306,14 +306,16 @@ Partial Public Class DBService
         End Try
     End Function
 
-    ''' <summary>The loyalty type of that id.</summary>
+    ''' <summary>The loyalty type of that id, and its discount lines (group code, category code, %) as the second table.</summary>
     Public Function fvGET_LOYALTYTYPE(ByVal sConnStr As String, ByVal sCode As Double, ByVal USR As String, ByVal PWD As String) As DataSet
-        Return GetDataSet(sConnStr, "select lt_id, lt_nm, lt_ttyp, lt_ctyp, lt_freeze from loyaltytype where lt_id = @id", "id", CInt(sCode))
+        Return GetDataSet(sConnStr, "select lt_id, lt_nm, lt_ttyp, lt_ctyp, lt_freeze from loyaltytype where lt_id = @id; " &
+            "select LD_GPCOD, LD_CATCOD, LD_PER from loyaltytypedet where ld_ltid = @id order by ld_sn", "id", CInt(sCode))
     End Function
 
     ''' <summary>
     ''' Saves loyalty type Id (a new one, numbered next, when Id is 0) from a serialised
-    ''' ClassFreeScheme; "1" when saved, else the message LoyaltyType shows.
+    ''' ClassFreeScheme, and its discount lines in place of the old ones from Xdet (DataTable.WriteXml
+    ''' rows of LD_GPCOD, LD_CATCOD, LD_PER); "1" when saved, else the message LoyaltyType shows.
     ''' </summary>
     Public Function fbAddLOYALTYTYPE(ByVal Ts As String, ByVal sCons As String, ByVal Xdet As String, ByVal Id As Integer, ByVal USR As String, ByVal PWD As String) As String
         Try
@@ -321,16 +323,40 @@ Partial Public Class DBService
             If X.Text("LoyTypNm") = "" Then Return "Name not given"
             Dim Pars() As Object = {"id", Id, "nm", X.Text("LoyTypNm"), "ttyp", X.Int("LoyTire"), "ctyp", X.Int("LoyCtyp"), "freeze", X.Int("Loyfreeze")}
             Using Cn As NpgsqlConnection = Connect(sCons)
-                If Id = 0 OrElse Run(Cn, "update loyaltytype set lt_nm = @nm, lt_ttyp = @ttyp, lt_ctyp = @ctyp, lt_freeze = @freeze where lt_id = @id", Pars) = 0 Then
-                    Run(Cn, "insert into loyaltytype (lt_id, lt_nm, lt_ttyp, lt_ctyp, lt_freeze) select case when @id = 0 then coalesce(max(lt_id), 0) + 1 " &
-                        "else @id end, @nm, @ttyp, @ctyp, @freeze from loyaltytype", Pars)
-                End If
+                Using Tr As NpgsqlTransaction = Cn.BeginTransaction()
+                    If Id = 0 OrElse Run(Cn, "update loyaltytype set lt_nm = @nm, lt_ttyp = @ttyp, lt_ctyp = @ctyp, lt_freeze = @freeze where lt_id = @id", Pars) = 0 Then
+                        Id = CInt(Scalar(Cn, "insert into loyaltytype (lt_id, lt_nm, lt_ttyp, lt_ctyp, lt_freeze) select case when @id = 0 then coalesce(max(lt_id), 0) + 1 " &
+                            "else @id end, @nm, @ttyp, @ctyp, @freeze from loyaltytype returning lt_id", Pars))
+                    End If
+                    Run(Cn, "delete from loyaltytypedet where ld_ltid = @id", "id", Id)
+                    Dim Sn As Integer = 0
+                    For Each R As XmlData In TableRows(Xdet)
+                        If R.Text("LD_GPCOD") = "" AndAlso R.Text("LD_CATCOD") = "" Then Continue For
+                        Sn += 1
+                        Run(Cn, "insert into loyaltytypedet (ld_ltid, ld_sn, ld_gpcod, ld_catcod, ld_per) values (@id, @sn, nullif(@gp, ''), nullif(@cat, ''), @per)",
+                            "id", Id, "sn", Sn, "gp", R.Text("LD_GPCOD"), "cat", R.Text("LD_CATCOD"), "per", R.Num("LD_PER"))
+                    Next
+                    Tr.Commit()
+                End Using
             End Using
             Return "1"
         Catch ex As Exception
             Console.Error.WriteLine("fbAddLOYALTYTYPE: " & ex.Message)
             Return ex.Message
         End Try
+    End Function
+
+    ''' <summary>
+    ''' Billing's loyalty discount % on product Cod for a member of loyalty type Ltid: the type's
+    ''' line for the product's category (pm_sg), else for its group (pm_ig), else 0. The card type
+    ''' and the rates change nothing.
+    ''' </summary>
+    Public Function Get_Loyaldisforbilling(ByVal Cod As String, ByVal Ltid As Double, ByVal Ctyp As Integer, ByVal Prt As Double, ByVal Srt As Double, ByVal sc As String) As Double
+        Using Cn As NpgsqlConnection = Connect(sc)
+            Return CDbl(If(Scalar(Cn, "select coalesce((select ld_per from loyaltytypedet where ld_ltid = @lt and ld_catcod = pm_sg order by ld_sn limit 1), " &
+                "(select ld_per from loyaltytypedet where ld_ltid = @lt and ld_gpcod = pm_ig order by ld_sn limit 1)) from promas where pm_cod = @cod",
+                "lt", CInt(Ltid), "cod", Trim(Cod)), 0))
+        End Using
     End Function
 
     ''' <summary>

@@ -11,6 +11,10 @@ Public Class ClassFreeScheme
     ''' XmlSerializer does not write private fields, so this proxy never appears in the XML.
     ''' </summary>
     Dim Srv As New DBService.DBService
+    ''' <summary>
+    ''' A loyalty type's discount lines with a group code (LTGpDet) or a category code (LTCatDet),
+    ''' as DataTable.WriteXml writes them; a type's Xdet carries all of them.
+    ''' </summary>
     Property LTGpDet As String
     Property LTCatDet As String
     ''' <summary>

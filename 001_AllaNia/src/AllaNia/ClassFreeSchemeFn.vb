@@ -99,7 +99,8 @@ Public Class ClassFreeSchemeFn
             MessageBox.Show(st)
         End If
     End Sub
-    Public Sub GetLoyaltyType(ByRef Cod As Double, Freedata As ClassFreeScheme)
+    ''' <summary>The type's head into Freedata and its discount lines (the second table) into Det.</summary>
+    Public Sub GetLoyaltyType(ByRef Cod As Double, Freedata As ClassFreeScheme, Optional ByRef Det As DataTable = Nothing)
         Dim dsType As New DataSet
         Try
             Srv.Url = m_URL
@@ -112,6 +113,7 @@ Public Class ClassFreeSchemeFn
                 Freedata.LoyTire = rnull(dsType.Tables(0).Rows(0)("lt_ttyp"))
                 Freedata.LoyCtyp = rnull(dsType.Tables(0).Rows(0)("lt_ctyp"))
                 Freedata.LoyTypExist = True
+                Det = dsType.Tables(1)
 
             Else
                 Freedata.LoyTypExist = False

@@ -32,9 +32,11 @@ Partial Class LoyaltyType
         Me.LblCtyp = New System.Windows.Forms.Label()
         Me.CmbCtyp = New System.Windows.Forms.ComboBox()
         Me.ChkFreeze = New System.Windows.Forms.CheckBox()
+        Me.DgvDet = New System.Windows.Forms.DataGridView()
         Me.CmdSave = New System.Windows.Forms.Button()
         Me.Cmdexit = New System.Windows.Forms.Button()
         Me.DbService1 = New allaNia.DBService.DBService()
+        CType(Me.DgvDet, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
         'LblCode
@@ -123,15 +125,23 @@ Partial Class LoyaltyType
         Me.ChkFreeze.TabIndex = 8
         Me.ChkFreeze.Text = "Freeze"
         '
+        'DgvDet
+        '
+        Me.DgvDet.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.DgvDet.Location = New System.Drawing.Point(30, 200)
+        Me.DgvDet.Name = "DgvDet"
+        Me.DgvDet.Size = New System.Drawing.Size(390, 170)
+        Me.DgvDet.TabIndex = 9
+        '
         'CmdSave
         '
         Me.CmdSave.BackColor = System.Drawing.Color.SteelBlue
         Me.CmdSave.Font = New System.Drawing.Font("Book Antiqua", 10.0!, CType((System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Italic), System.Drawing.FontStyle))
         Me.CmdSave.ForeColor = System.Drawing.Color.White
-        Me.CmdSave.Location = New System.Drawing.Point(170, 210)
+        Me.CmdSave.Location = New System.Drawing.Point(170, 385)
         Me.CmdSave.Name = "CmdSave"
         Me.CmdSave.Size = New System.Drawing.Size(83, 41)
-        Me.CmdSave.TabIndex = 9
+        Me.CmdSave.TabIndex = 10
         Me.CmdSave.Text = "&Save"
         Me.CmdSave.UseVisualStyleBackColor = False
         '
@@ -140,10 +150,10 @@ Partial Class LoyaltyType
         Me.Cmdexit.BackColor = System.Drawing.Color.SteelBlue
         Me.Cmdexit.Font = New System.Drawing.Font("Book Antiqua", 10.0!, CType((System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Italic), System.Drawing.FontStyle))
         Me.Cmdexit.ForeColor = System.Drawing.Color.White
-        Me.Cmdexit.Location = New System.Drawing.Point(259, 210)
+        Me.Cmdexit.Location = New System.Drawing.Point(259, 385)
         Me.Cmdexit.Name = "Cmdexit"
         Me.Cmdexit.Size = New System.Drawing.Size(83, 41)
-        Me.Cmdexit.TabIndex = 10
+        Me.Cmdexit.TabIndex = 11
         Me.Cmdexit.Text = "&Close"
         Me.Cmdexit.UseVisualStyleBackColor = False
         Me.Cmdexit.CausesValidation = False
@@ -157,9 +167,10 @@ Partial Class LoyaltyType
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(420, 280)
+        Me.ClientSize = New System.Drawing.Size(450, 445)
         Me.Controls.Add(Me.Cmdexit)
         Me.Controls.Add(Me.CmdSave)
+        Me.Controls.Add(Me.DgvDet)
         Me.Controls.Add(Me.ChkFreeze)
         Me.Controls.Add(Me.CmbCtyp)
         Me.Controls.Add(Me.LblCtyp)
@@ -173,6 +184,7 @@ Partial Class LoyaltyType
         Me.Name = "LoyaltyType"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Loyalty Types"
+        CType(Me.DgvDet, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
         Me.PerformLayout()
 
@@ -186,6 +198,7 @@ Partial Class LoyaltyType
     Friend WithEvents LblCtyp As System.Windows.Forms.Label
     Friend WithEvents CmbCtyp As System.Windows.Forms.ComboBox
     Friend WithEvents ChkFreeze As System.Windows.Forms.CheckBox
+    Friend WithEvents DgvDet As System.Windows.Forms.DataGridView
     Friend WithEvents CmdSave As System.Windows.Forms.Button
     Friend WithEvents Cmdexit As System.Windows.Forms.Button
     Friend WithEvents DbService1 As DBService.DBService

@@ -1,8 +1,8 @@
 Namespace allaNia
 ''' <summary>
-''' Loyalty > Loyalty Types: a loyalty type's name, tier, card type and freeze
-''' (ClassFreeSchemeFn.GetLoyaltyType, InsertLOYALTYPE). A blank number saves a new type under
-''' the next number.
+''' Loyalty > Loyalty Types: a loyalty type's name, tier, card type and freeze, and its discount
+''' lines, each a product group or category code with its % (ClassFreeSchemeFn.GetLoyaltyType,
+''' InsertLOYALTYPE). A blank number saves a new type under the next number.
 ''' </summary>
 Public Class LoyaltyType
     Private Editing As Boolean
@@ -10,6 +10,7 @@ Public Class LoyaltyType
     Dim FreedataFn As New ClassFreeSchemeFn
     Dim Userdata As New ClassUserMas
     Dim UserdataFn As New ClassUserMasFn
+    Dim DetDt As DataTable
 
     Private Sub LoyaltyType_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         Me.WindowState = FormWindowState.Normal
@@ -26,7 +27,7 @@ Public Class LoyaltyType
                 Me.Close()
             End If
         ElseIf e.KeyCode = Keys.Return Then
-            If TypeOf Me.ActiveControl Is Button Then Exit Sub
+            If TypeOf Me.ActiveControl Is Button Or TypeOf Me.ActiveControl Is DataGridView Then Exit Sub
             SendKeys.Send("{tab}")
         End If
     End Sub
@@ -50,8 +51,39 @@ Public Class LoyaltyType
         CmbTier.SelectedIndex = 0
         CmbCtyp.SelectedIndex = 0
         ChkFreeze.Checked = False
+        LoadGrid(New DataTable)
         Editing = False
     End Sub
+
+    ''' <summary>Binds the discount lines: a group code, a category code and the discount %.</summary>
+    Private Sub LoadGrid(ByVal Dt As DataTable)
+        DetDt = New DataTable("Table")
+        DetDt.Columns.Add(New DataColumn("LD_GPCOD", GetType(String)))
+        DetDt.Columns.Add(New DataColumn("LD_CATCOD", GetType(String)))
+        DetDt.Columns.Add(New DataColumn("LD_PER", GetType(String)))
+        For Each dr As DataRow In Dt.Rows
+            DetDt.Rows.Add(RnullS(dr("LD_GPCOD")), RnullS(dr("LD_CATCOD")), rnull(dr("LD_PER")))
+        Next
+        ' Under Mono the grid's own new row loses what is typed into it, so the table keeps a blank last row instead.
+        DetDt.Rows.Add() : DetDt.DefaultView.AllowNew = False
+        DgvDet.DataSource = DetDt
+        DgvDet.Columns("LD_GPCOD").HeaderText = "Group"
+        DgvDet.Columns("LD_CATCOD").HeaderText = "Category"
+        DgvDet.Columns("LD_PER").HeaderText = "Disc %"
+    End Sub
+
+    ''' <summary>Typing into the blank last row gives the grid the next blank row.</summary>
+    Private Sub DgvDet_CellBeginEdit(ByVal sender As Object, ByVal e As DataGridViewCellCancelEventArgs) Handles DgvDet.CellBeginEdit
+        If e.RowIndex = DetDt.Rows.Count - 1 Then DetDt.Rows.Add()
+    End Sub
+
+    ''' <summary>The lines that Filter keeps, as DataTable.WriteXml writes them.</summary>
+    Private Function DetXml(ByVal Filter As String) As String
+        Dim sw As New System.IO.StringWriter
+        Dim Dv As New DataView(DetDt, Filter, "", DataViewRowState.CurrentRows)
+        Dv.ToTable("Table").WriteXml(sw)
+        Return sw.ToString
+    End Function
 
     Sub scatter()
         Txtname.Text = Trim(RnullS(Freedata.LoyTypNm))
@@ -71,11 +103,13 @@ Public Class LoyaltyType
             Editing = False
             Exit Sub
         End If
-        FreedataFn.GetLoyaltyType(Val(TxtCode.Text), Freedata)
+        Dim Dt As New DataTable
+        FreedataFn.GetLoyaltyType(Val(TxtCode.Text), Freedata, Dt)
         If Freedata.LoyTypExist Then
             Editing = True
             If Not Userdata.Edit Then CmdSave.Enabled = False
             scatter()
+            LoadGrid(Dt)
         Else
             Editing = False
             If Not Userdata.Add Then e.Cancel = True
@@ -92,7 +126,10 @@ Public Class LoyaltyType
         Freedata.LoyTire = CmbTier.SelectedIndex
         Freedata.LoyCtyp = CmbCtyp.SelectedIndex
         Freedata.Loyfreeze = IIf(ChkFreeze.Checked, 1, 0)
-        Freedata.Xdet = ""
+        DgvDet.EndEdit() : BindingContext(DetDt).EndCurrentEdit()
+        Freedata.LTGpDet = DetXml("LD_GPCOD <> ''")
+        Freedata.LTCatDet = DetXml("LD_CATCOD <> ''")
+        Freedata.Xdet = DetXml("LD_GPCOD <> '' Or LD_CATCOD <> ''")
         FreedataFn.InsertLOYALTYPE(Freedata)
         TxtCode.Text = ""
         ClearAll()

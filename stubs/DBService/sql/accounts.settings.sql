@@ -25,6 +25,16 @@ create table loyaltytype (
     lt_freeze int
 );
 
+-- A loyalty type's discount lines (LoyaltyType's grid: fbAddLOYALTYTYPE, fvGET_LOYALTYTYPE): a
+-- product group (ld_gpcod = pm_ig) or category (ld_catcod = pm_sg) and its % (Get_Loyaldisforbilling).
+create table loyaltytypedet (
+    ld_ltid int references loyaltytype (lt_id) on delete cascade,
+    ld_sn int,
+    ld_gpcod citext,
+    ld_catcod citext,
+    ld_per float8
+);
+
 -- Loyalty members (LoyaltyMas: fvGET_LOYALTYMAS by code, mobile or card id, fbAddLOYALTYMAS;
 -- m_srchLoyaltymas).
 create table loyaltymas (
