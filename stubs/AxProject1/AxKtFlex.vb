@@ -496,7 +496,10 @@ Namespace AxProject1
             RaiseEvent RowColChange(Me, EventArgs.Empty)
         End Sub
 
-        ''' <summary>Moves to the next column that is shown and not skipped, on to the next row (added when needed).</summary>
+        ''' <summary>
+        ''' Moves to the next column that is shown and not skipped, on to the next row (added when needed):
+        ''' to its first such column, or the same column when every shown column is skipped.
+        ''' </summary>
         Private Sub MoveNext()
             Dim r As Integer = m_Row
             For c As Integer = m_Col + 1 To m_Cols - 1
@@ -506,7 +509,7 @@ Namespace AxProject1
                 End If
             Next
             Dim first As Integer = FirstEntryCol()
-            If first < 0 Then Return
+            If first < 0 Then first = m_Col
             If r + 1 >= m_Cells.Count Then Rows = m_Cells.Count + 1
             SetPosition(r + 1, first)
         End Sub

@@ -409,7 +409,7 @@ Partial Public Class DBService
     ''' account on the other side; Table1 holds the cleared balance before FromDt (opb).
     ''' </summary>
     Public Function fvGetPASSBOOK(ByVal sConnStr As String, ByVal FromDt As String, ByVal ToDt As String, ByRef Brcod As String, ByVal Cf As String, ByVal Wusr As String, ByVal Wpwd As String) As DataSet
-        Return GetDataSet(sConnStr, "select le_cdt, le_dt, le_vtyp, le_vn, le_chn, le_chdt, le_rn, particulars, le_tc, le_amt, na_nar from (" &
+        Return GetDataSet(sConnStr, "select le_cdt, le_dt, le_vtyp, le_vn, " & LineChequeNo & ", le_chdt, le_rn, particulars, le_tc, le_amt, na_nar from (" &
             LedgerLines & "where a.ac_cod = @cod and (cast(@bc as text) = '' or l.le_bc = @bc) " &
             "and coalesce(l.le_flg, '') = 'Y' and l.le_cdt >= @f and l.le_cdt < @t + interval '1 day') b " &
             "order by le_cdt, le_dt, le_vtyp, le_vn, le_sn; " &
@@ -418,9 +418,13 @@ Partial Public Class DBService
             "cod", UCase(Trim(Cf)), "bc", UCase(Trim(Brcod)), "f", StmDate(FromDt), "t", StmDate(ToDt))
     End Function
 
+    ' A bank line's cheque number: its own (le_chn), else the number its voucher gave it (le_rn: Receipt and
+    ' Payment Voucher send their cheque number there), as Cheque Clearing shows it.
+    Private Const LineChequeNo As String = "coalesce(nullif(le_chn, ''), le_rn) as le_chn"
+
     ' The lines of a bank account not cleared as on @t: not flagged 'Y' by the cheque clearing entry
     ' (ChequeReal), or cleared (le_cdt) later.
-    Private Const UnclearedLines As String = "select le_dt, le_vtyp, le_vn, le_sn, le_chn, le_chdt, le_rn, a.ac_cod, a.ac_nm, particulars, le_tc, " &
+    Private Const UnclearedLines As String = "select le_dt, le_vtyp, le_vn, le_sn, " & LineChequeNo & ", le_chdt, le_rn, a.ac_cod, a.ac_nm, particulars, le_tc, " &
         "case when le_tc = '1' then le_amt else 0 end as debit, case when le_tc = '2' then le_amt else 0 end as credit, le_bc from (" &
         "select l.*, a.ac_cod, a.ac_nm, a.ac_untyp, coalesce(o.ac_nm, (select x.ac_nm from ledger y join acmas x on x.ac_id = y.le_acid " &
         "where y.le_vtyp = l.le_vtyp and y.le_vn = l.le_vn and y.le_tc <> l.le_tc order by y.le_sn limit 1)) as particulars " &

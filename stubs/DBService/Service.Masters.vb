@@ -125,7 +125,8 @@ Partial Public Class DBService
 
     ''' <summary>
     ''' Adds (Editdata 0) or updates (Editdata 1) the branch Code from the one-row table Brmas writes
-    ''' (DataTable.WriteXml, columns CBR_*). An existing code is updated either way. Answers the code.
+    ''' (DataTable.WriteXml, columns CBR_*). An existing code is updated either way; a new one gets an
+    ''' account of its own (br_accod). Answers the code.
     ''' </summary>
     Public Function fbAddBranchXML(ByVal Ts As String, ByVal sCons As String, ByVal Editdata As Integer, ByVal Code As String, ByVal wusr As String, ByVal wpwd As String) As String
         Dim Doc As New XmlDocument
@@ -156,6 +157,14 @@ Partial Public Class DBService
             If Run(Cn, "update brmas set " & Upd & " where br_cod = @cod", Pars.ToArray()) = 0 Then
                 Run(Cn, "insert into brmas (br_cod, " & String.Join(", ", Sets) & ") values (@cod, " &
                     String.Join(", ", Sets.Select(Function(S) "@" & S.Substring(3))) & ")", Pars.ToArray())
+                ' A new branch gets an account of its own under the settings' sundry debtors group (br_accod),
+                ' the customer account that the transfer screens bill it by.
+                Dim Gc As String = Trim(CStr(Scalar(Cn, "select sy_sd::text from sysc limit 1")))
+                Dim Ac As String = NewAccountCode(Cn, Gc)
+                Run(Cn, "insert into acmas (ac_cod, ac_nm, ac_pl, ac_gc, ac_grid, ac_typ, ac_untyp, ac_maingc, ac_seq, ac_vat, ac_gstper, ac_cgstac, ac_sgstac, ac_igstac) " &
+                    "values (@ac, @nm, '', @gc, (select gr_id from groupmas where gr_cod = @gc), 1, 'SD', @maingc, 0, 0, 0, '', '', '')",
+                    "ac", Ac, "nm", X.Text("CBR_NM"), "gc", Gc, "maingc", MainGroup(Cn, Gc))
+                Run(Cn, "update brmas set br_accod = @ac where br_cod = @cod", "ac", Ac, "cod", Cod)
             End If
         End Using
         Return Cod

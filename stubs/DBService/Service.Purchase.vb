@@ -312,7 +312,7 @@ Partial Public Class DBService
     ''' <summary>
     ''' The purchase order DVn of the branch: one row per line with the head (RH_ columns, as
     ''' ClassReordFn reads them), the line (BI_, and as GRN Entry's GET_LPO reads it: RO_PMCOD, RO_QTY,
-    ''' RO_FRQ, RO_RATE, RO_DISPER, RO_RQTY the quantity received, none stored) and the product's name,
+    ''' RO_FRQ, RO_RATE, RO_DISPER, RO_RQTY what GRNs received of it) and the product's name,
     ''' pack and order level.
     ''' </summary>
     Public Function fvGetTLPO(ByVal sc As String, ByVal DVn As String, ByVal BRCOD As String) As DataSet
@@ -320,16 +320,19 @@ Partial Public Class DBService
         If Not Integer.TryParse(Trim(DVn), Vn) Then Vn = 0
         Return GetDataSet(sc, "select h.bi_vno as rh_vn, h.bi_brcod as rh_bc, h.bi_dt as rh_dt, h.bi_sucod as rh_sucod, h.bi_no as rh_no, " &
             "h.bi_ref as rh_ref, h.bi_cperson as rh_cperson, h.bi_notes as rh_notes, h.bi_flg as rh_flg, h.bi_rem as rh_rem, ac_nm as su_nm, " &
-            "pm_nm, pm_un, pm_stl, d.bi_pmcod as ro_pmcod, d.bi_qty as ro_qty, d.bi_frq as ro_frq, d.bi_rt as ro_rate, 0::float8 as ro_rqty, d.bi_disper as ro_disper, " &
+            "pm_nm, pm_un, pm_stl, d.bi_pmcod as ro_pmcod, d.bi_qty as ro_qty, d.bi_frq as ro_frq, d.bi_rt as ro_rate, coalesce(d.bi_rqty, 0) as ro_rqty, d.bi_disper as ro_disper, " &
             "d.* from lpohead h join lpodet d on d.bi_vno = h.bi_vno left join promas on pm_cod = d.bi_pmcod " &
             "left join acmas on ac_cod = h.bi_sucod where h.bi_vno = @vn and h.bi_brcod = @br order by d.bi_sno",
             "vn", Vn, "br", Trim(BRCOD))
     End Function
 
-    ''' <summary>The branch's pending purchase orders (BI_DT, BI_VNO, SU_NM, BI_REM).</summary>
+    ' A purchase order (lpohead h) not received in full: a line of it has more ordered than its GRNs received.
+    Friend Const LpoOpen As String = "exists (select 1 from lpodet o where o.bi_vno = h.bi_vno and coalesce(o.bi_qty, 0) + coalesce(o.bi_frq, 0) - coalesce(o.bi_rqty, 0) > 0)"
+
+    ''' <summary>The branch's pending purchase orders, not received in full (BI_DT, BI_VNO, SU_NM, BI_REM).</summary>
     Public Function fvGetTLPOPending(ByVal sc As String, ByVal BRCOD As String) As DataSet
-        Return GetDataSet(sc, "select bi_dt as ""BI_DT"", bi_vno as ""BI_VNO"", ac_nm as ""SU_NM"", bi_rem as ""BI_REM"" from lpohead " &
-            "left join acmas on ac_cod = bi_sucod where bi_brcod = @br and bi_flg <> 'A' order by bi_vno", "br", Trim(BRCOD))
+        Return GetDataSet(sc, "select bi_dt as ""BI_DT"", bi_vno as ""BI_VNO"", ac_nm as ""SU_NM"", bi_rem as ""BI_REM"" from lpohead h " &
+            "left join acmas on ac_cod = bi_sucod where bi_brcod = @br and bi_flg <> 'A' and " & LpoOpen & " order by bi_vno", "br", Trim(BRCOD))
     End Function
 
     ''' <summary>Deletes the pending purchase order VOUNO; False when there is no such pending order.</summary>
@@ -551,6 +554,9 @@ Partial Public Class DBService
                         Next
                         If CDbl(L("trd_taxamt")) - Gst <> 0 Then PurSum(Debits, Pu, CDbl(L("trd_taxamt")) - Gst)
                     Next
+                    ' The purchase order the entry was made from (trh_ordno, its number) records what each of its products received.
+                    Run(Cn, "update lpodet d set bi_rqty = coalesce(d.bi_rqty, 0) + r.q from (select rd_pc, sum(rd_qty + rd_frq) as q from rctdet where rd_rhid = @rhid group by rd_pc) r " &
+                        "where d.bi_pmcod = r.rd_pc and d.bi_vno = (select bi_vno from lpohead where bi_vno::text = @ord and bi_brcod = @br)", "rhid", Rhid, "ord", Trim(Convert.ToString(H("trh_ordno"))), "br", Brcod)
                     Dim Adj As DataTable = Fill(Cn, "select * from trctadj where ra_vn = @vn order by ra_id", "", New Object() {"vn", Vn}).Tables(0)
                     For Each R As DataRow In Adj.Rows
                         If CInt(R("ra_typ")) = 1 Then PurSum(Debits, CStr(R("ra_accod")), CDbl(R("ra_amt")))

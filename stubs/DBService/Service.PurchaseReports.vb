@@ -212,8 +212,9 @@ Partial Public Class DBService
             "where x.""PM_LID"" is null or x.""PM_LID"" < @f order by x.cm_nm, x.""PM_NM""",
             "bc", UCase(Trim(Brcod)), "code", Trim(Grcod), "f", StmDate(FromDt))
     End Function
-    ' A stock report's movements in branch @bc ("" every branch), in loose units, each with its date:
-    ' the sales (cancelled bills left out) and delivery note lines that took stock from a batch
+    ' A stock report's movements in branch @bc ("" every branch), in loose units, each with its date and
+    ' the order it was entered in (ord): the sales (cancelled bills and the lines of an invoiced delivery
+    ' note, whose note took the stock, left out) and delivery note lines that took stock from a batch
     ' (saldet, dcsaldet of sql/accounts.Sales.sql; issues, with their value at the selling rate);
     ' the GRN lines (rctdet; receipts), a cancelled GRN's lines taken back out; and as other receipts
     ' and other issues the posted stock adjustments and PDT entries (adjdet, stkentrydet of
@@ -221,28 +222,28 @@ Partial Public Class DBService
     ' transfers out of @bc and into it (tfrdet, the head's sh_cucod the branch it went to).
     Private Const StockMoves As String = "mv as (" &
         "select sd_pc as cod, sd_dt as dt, sd_no::text as vno, 'Sales' as typ, 0::float8 as rct, 0::float8 as othrct, " &
-        "coalesce(sd_qty, 0) + coalesce(sd_frq, 0) as iss, 0::float8 as othiss, coalesce(sd_qty, 0) * coalesce(sd_srt, 0) as issval " &
-        "from saldet where coalesce(sd_stid, 0) <> 0 and (@bc = '' or sd_brcod = @bc) and not exists (select 1 from salhead where sh_id = sd_shid and sh_flg = 'C') " &
-        "union all select sd_pc, sd_dt, sd_no::text, 'Delivery Note', 0, 0, coalesce(sd_qty, 0) + coalesce(sd_frq, 0), 0, coalesce(sd_qty, 0) * coalesce(sd_srt, 0) " &
+        "coalesce(sd_qty, 0) + coalesce(sd_frq, 0) as iss, 0::float8 as othiss, coalesce(sd_qty, 0) * coalesce(sd_srt, 0) as issval, sd_entry as ord " &
+        "from saldet where coalesce(sd_stid, 0) <> 0 and coalesce(sd_dcsdid, 0) = 0 and (@bc = '' or sd_brcod = @bc) and not exists (select 1 from salhead where sh_id = sd_shid and sh_flg = 'C') " &
+        "union all select sd_pc, sd_dt, sd_no::text, 'Delivery Note', 0, 0, coalesce(sd_qty, 0) + coalesce(sd_frq, 0), 0, coalesce(sd_qty, 0) * coalesce(sd_srt, 0), sd_entry " &
         "from dcsaldet where coalesce(sd_stid, 0) <> 0 and (@bc = '' or sd_brcod = @bc) " &
         "union all select d.ad_cod, h.ah_dt, h.ah_billno::text, 'Stock Adjustment', 0, " &
         "greatest((d.ad_aqty - d.ad_mqty) * coalesce(nullif(p.pm_un, 0), 1) + d.ad_alqty - d.ad_mlqty, 0), 0, " &
-        "greatest(-((d.ad_aqty - d.ad_mqty) * coalesce(nullif(p.pm_un, 0), 1) + d.ad_alqty - d.ad_mlqty), 0), 0 " &
+        "greatest(-((d.ad_aqty - d.ad_mqty) * coalesce(nullif(p.pm_un, 0), 1) + d.ad_alqty - d.ad_mlqty), 0), 0, d.ad_entry " &
         "from adjhead h join adjdet d on d.ad_vn = h.ah_vn left join promas p on p.pm_cod = d.ad_cod " &
         "where h.ah_flg = 'Y' and (@bc = '' or h.ah_brcod = @bc) " &
-        "union all select d.rd_pc, d.rd_dt, d.rd_grn::text, 'GRN', (d.rd_qty + d.rd_frq + coalesce(s.st_repl, 0)) * coalesce(nullif(d.rd_bun, 0), 1), 0, 0, 0, 0 " &
+        "union all select d.rd_pc, d.rd_dt, d.rd_grn::text, 'GRN', (d.rd_qty + d.rd_frq + coalesce(s.st_repl, 0)) * coalesce(nullif(d.rd_bun, 0), 1), 0, 0, 0, 0, d.rd_entry " &
         "from rctdet d left join stomas s on s.st_id = d.rd_stid where (@bc = '' or d.rd_brcod = @bc) " &
-        "union all select d.rd_pc, d.rd_dt, d.rd_grn::text, 'GRN Cancel', 0, 0, 0, (d.rd_qty + d.rd_frq) * coalesce(nullif(d.rd_bun, 0), 1), 0 " &
+        "union all select d.rd_pc, d.rd_dt, d.rd_grn::text, 'GRN Cancel', 0, 0, 0, (d.rd_qty + d.rd_frq) * coalesce(nullif(d.rd_bun, 0), 1), 0, d.rd_entry " &
         "from rctdet d join rcthead h on h.rh_id = d.rd_rhid where h.rh_flg = 'C' and (@bc = '' or d.rd_brcod = @bc) " &
-        "union all select d.rd_pc, d.rd_dt, d.rd_no::text, 'Purchase Return', 0, 0, 0, (d.rd_qty + d.rd_frq) * coalesce(nullif(d.rd_bun, 0), 1), 0 " &
+        "union all select d.rd_pc, d.rd_dt, d.rd_no::text, 'Purchase Return', 0, 0, 0, (d.rd_qty + d.rd_frq) * coalesce(nullif(d.rd_bun, 0), 1), 0, d.rd_entry " &
         "from pretdet d join prethead h on h.rh_id = d.rd_rhid where coalesce(h.rh_flg, '') <> 'C' and (@bc = '' or d.rd_brcod = @bc) " &
-        "union all select sd_pc, sd_dt, sd_no::text, 'Sales Return', 0, coalesce(sd_qty, 0) + coalesce(sd_frq, 0), 0, 0, 0 " &
+        "union all select sd_pc, sd_dt, sd_no::text, 'Sales Return', 0, coalesce(sd_qty, 0) + coalesce(sd_frq, 0), 0, 0, 0, sd_entry " &
         "from sretdet where coalesce(sd_stid, 0) <> 0 and (@bc = '' or sd_brcod = @bc) and not exists (select 1 from srethead where sh_id = sd_shid and sh_flg = 'C') " &
-        "union all select d.sd_pc, d.sd_dt, d.sd_no::text, 'Branch Transfer Out', 0, 0, 0, coalesce(d.sd_qty, 0) + coalesce(d.sd_frq, 0), 0 " &
+        "union all select d.sd_pc, d.sd_dt, d.sd_no::text, 'Branch Transfer Out', 0, 0, 0, coalesce(d.sd_qty, 0) + coalesce(d.sd_frq, 0), 0, d.sd_entry " &
         "from tfrdet d join tfrhead h on h.sh_id = d.sd_shid where coalesce(d.sd_stid, 0) <> 0 and coalesce(h.sh_flg, '') <> 'C' and (@bc = '' or d.sd_brcod = @bc) " &
-        "union all select d.sd_pc, d.sd_dt, d.sd_no::text, 'Branch Transfer In', 0, coalesce(d.sd_qty, 0) + coalesce(d.sd_frq, 0), 0, 0, 0 " &
+        "union all select d.sd_pc, d.sd_dt, d.sd_no::text, 'Branch Transfer In', 0, coalesce(d.sd_qty, 0) + coalesce(d.sd_frq, 0), 0, 0, 0, d.sd_entry " &
         "from tfrdet d join tfrhead h on h.sh_id = d.sd_shid where coalesce(h.sh_flg, '') <> 'C' and (@bc = '' or h.sh_cucod = @bc) " &
-        "union all select d.sd_pc, h.sh_dt, h.sh_vn::text, 'PDT Conversion', 0, greatest(d.sd_qty - d.sd_bqty, 0), 0, greatest(d.sd_bqty - d.sd_qty, 0), 0 " &
+        "union all select d.sd_pc, h.sh_dt, h.sh_vn::text, 'PDT Conversion', 0, greatest(d.sd_qty - d.sd_bqty, 0), 0, greatest(d.sd_bqty - d.sd_qty, 0), 0, d.sd_entry " &
         "from stkentrydet d join stkentry h on h.sh_vn = d.sd_vn and h.sh_brcod = d.sd_brcod where h.sh_uflg = 'Y' and (@bc = '' or h.sh_brcod = @bc))"
 
     ''' <summary>
@@ -274,7 +275,7 @@ Partial Public Class DBService
     End Function
     ''' <summary>
     ''' The stock ledger of product Code in branch Brcod: its opening stock at the end of Dt, then each
-    ''' movement from dtf to dtt in date order with the receipts, issues and running balance, in packs
+    ''' movement from dtf to dtt by date (within a day as entered) with the receipts, issues and running balance, in packs
     ''' (id, Product, Date, Particulars, VouNo, Receipts, Issues, Balance).
     ''' </summary>
     Public Function fvGetStockLEDGER(ByVal Scon As String, ByVal Dt As String, ByVal dtf As String, ByVal dtt As String, ByVal Code As String, ByVal Brcod As String, ByVal wusr As String, ByVal wpwd As String) As DataSet
@@ -284,7 +285,7 @@ Partial Public Class DBService
             "coalesce((select sum(rct + othrct - iss - othiss) from mv where cod = @code and dt >= @o), 0) as qty), " &
             "l as (select 0 as id, @o - interval '1 day' as dt, 'Opening Stock' as typ, '' as vno, case when op.qty > 0 then op.qty else 0 end as rct, " &
             "case when op.qty < 0 then -op.qty else 0 end as iss from op " &
-            "union all select row_number() over (order by dt, vno), dt, typ, vno, rct + othrct, iss + othiss from mv where cod = @code and dt >= @o and dt < @c) " &
+            "union all select row_number() over (order by dt, ord, iss), dt, typ, vno, rct + othrct, iss + othiss from mv where cod = @code and dt >= @o and dt < @c) " &
             "select l.id, p.pm_nm as ""Product"", l.dt as ""Date"", l.typ as ""Particulars"", l.vno as ""VouNo"", l.rct / p.un as ""Receipts"", l.iss / p.un as ""Issues"", " &
             "sum(l.rct - l.iss) over (order by l.id) / p.un as ""Balance"" from l cross join p order by l.id",
             "code", Trim(Code), "bc", UCase(Trim(Brcod)), "o", StmDate(Dt).AddDays(1), "c", StmDate(dtt).AddDays(1))
@@ -331,7 +332,7 @@ Partial Public Class DBService
 #Region "Purchase order and adhoc registers"
     ''' <summary>
     ''' The purchase orders' lines (lpohead, lpodet of sql/accounts.Purchase.sql) dated DTF to Dtto in
-    ''' branch Brcod; Opt 0 every order, 1 the pending ones, 2 the approved ones.
+    ''' branch Brcod; Opt 0 every order, 1 the pending ones (not received in full), 2 the approved ones.
     ''' </summary>
     Public Function fvGetLPOReport(ByVal SC As String, ByVal DTF As String, ByVal Dtto As String, ByVal Brcod As String, ByVal Opt As Integer) As DataSet
         Return GetDataSet(SC, "select h.bi_no, h.bi_vno, h.bi_dt, a.ac_nm, d.bi_sno, d.bi_pmcod, p.pm_nm, p.pm_un, d.bi_qty, d.bi_frq, d.bi_rt, " &
@@ -339,7 +340,7 @@ Partial Public Class DBService
             "case when h.bi_flg = 'A' then 'Approved' else 'Pending' end as bi_status " &
             "from lpohead h join lpodet d on d.bi_vno = h.bi_vno left join promas p on p.pm_cod = d.bi_pmcod left join acmas a on a.ac_cod = h.bi_sucod " &
             "where h.bi_dt >= @f and h.bi_dt < @t and h.bi_brcod = @bc " &
-            "and (@opt = 0 or (@opt = 1 and h.bi_flg <> 'A') or (@opt = 2 and h.bi_flg = 'A')) order by h.bi_dt, h.bi_vno, d.bi_sno",
+            "and (@opt = 0 or (@opt = 1 and h.bi_flg <> 'A' and " & LpoOpen & ") or (@opt = 2 and h.bi_flg = 'A')) order by h.bi_dt, h.bi_vno, d.bi_sno",
             "f", StmDate(DTF), "t", StmDate(Dtto).AddDays(1), "bc", UCase(Trim(Brcod)), "opt", Opt)
     End Function
 
@@ -557,7 +558,7 @@ Partial Public Class DBService
 
     ''' <summary>
     ''' The stock ledger of product Code in branch Brcod ("" every branch) for the bill screens and
-    ''' Product Info: its stock at the end of Dt, then each movement from dtf to dtt in date order
+    ''' Product Info: its stock at the end of Dt, then each movement from dtf to dtt by date (within a day as entered)
     ''' (Type, Particulars, BillDate, GrnNo) with its Receipt, Issue and running Balance in packs and
     ''' its value (Rate, Amount), with the product's columns the screens' grids hide.
     ''' </summary>
@@ -568,7 +569,7 @@ Partial Public Class DBService
             "coalesce((select sum(rct + othrct - iss - othiss) from mv where cod = @code and dt >= @o), 0) as qty), " &
             "l as (select 0 as id, @o - interval '1 day' as dt, 'Opening Stock' as typ, '' as vno, case when op.qty > 0 then op.qty else 0 end as rct, " &
             "case when op.qty < 0 then -op.qty else 0 end as iss, 0::float8 as val from op " &
-            "union all select row_number() over (order by dt, vno), dt, typ, vno, rct + othrct, iss + othiss, issval from mv where cod = @code and dt >= @o and dt < @c) " &
+            "union all select row_number() over (order by dt, ord, iss), dt, typ, vno, rct + othrct, iss + othiss, issval from mv where cod = @code and dt >= @o and dt < @c) " &
             "select l.id as ""HId"", l.typ as ""Type"", l.typ as ""Particulars"", l.dt as ""BillDate"", l.vno as ""GrnNo"", l.rct / p.un as ""Receipt"", l.iss / p.un as ""Issue"", " &
             "sum(l.rct - l.iss) over (order by l.id) / p.un as ""Balance"", case when l.iss > 0 then l.val / l.iss * p.un else 0 end as ""Rate"", l.val as ""Amount"", " &
             "p.prt as ""Cost"", p.pm_cod as ""ProdCode"", p.pm_nm as ""Product"", p.pm_barcode as ""Barcode"", '' as ""BatchNo"", null::timestamp as ""ExpDate"", " &

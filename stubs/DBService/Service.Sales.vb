@@ -69,8 +69,8 @@ Partial Public Class DBService
     ''' Saves a bill of Billing (Ts: a serialised ClassBilling; Orddet: the lines, Table rows of
     ''' TRD_*; Paydet: PAY_COD, PAY_QTY, PAY_RATE, PAY_AMT, PAY_CARDNO; AddlessDet: ac_cod, ac_amt,
     ''' ac_rem, ac_acid). Billtype 0 is a sales bill (salhead/saldet, its payments in credit, its
-    ''' ledger posting as a sales voucher '02'), 1 a branch transfer to the branch in Crcode
-    ''' (tfrhead/tfrdet, the stock added there), 2 a delivery note (dcsalhead/dcsaldet, stock held in
+    ''' ledger posting as a sales voucher '02'), 1 a branch transfer to the branch whose account is
+    ''' Crcode (tfrhead/tfrdet under that branch's code, the stock added there), 2 a delivery note (dcsalhead/dcsaldet, stock held in
     ''' st_dcqty). The stock leaves stomas (the line's TRD_STID, else the product's first row in the
     ''' branch). The answer is the bill number, or a text starting with Error.
     ''' </summary>
@@ -97,6 +97,9 @@ Partial Public Class DBService
                         "from brmas where br_cod = @br for update", "", New Object() {"br", Brcod}).Tables(0)
                     If Br.Rows.Count = 0 Then Return "Error Branch " & Brcod & " not found"
                     Dim Brid As Long = CLng(Br.Rows(0)("br_id"))
+                    ' A transfer's party is the account of the branch it goes to (br_accod): the transfer is kept under that branch's code.
+                    Dim Party As String = B.Text("Crcode")
+                    If Tfr Then Party = CStr(If(Scalar(Cn, "select br_cod from brmas where br_accod = @ac and br_cod <> @br order by br_id limit 1", "ac", Party, "br", Brcod), Party))
                     ' A bill that names its saved number and id (BillEdit) is saved again under them: its stock comes
                     ' back and its lines, payments, add/less, offers and voucher go before it is written anew. Billing's
                     ' copy and cancel boxes leave a bill they found (BillExists) on the same object: that one is not edited.
@@ -119,7 +122,7 @@ Partial Public Class DBService
                         "sh_amt, sh_disamt, sh_disper, sh_offerdis, sh_tax, sh_cess, sh_cess2, sh_coi, sh_add, sh_cashrcvd, sh_baltopay, sh_cramt, sh_sramt, sh_srno, sh_ratetyp, " &
                         "sh_ordno, sh_orddt, sh_ohid, sh_ship1, sh_ship2, sh_ship3, sh_ship4, sh_rem) values (@no, @br, @brid, @dt, @tc, @typ, @cucod, @cuid, @name, @mobile, @rc, @usr, " &
                         "@amt, @disamt, @disper, @offerdis, @tax, @cess, @cess2, @coi, @add, @cash, @bal, @cramt, @sramt, @srno, @ratetyp, @ordno, @orddt, @ohid, @s1, @s2, @s3, @s4, @rem) returning sh_id",
-                        "no", Billno, "br", Brcod, "brid", Brid, "dt", Bdt, "tc", Tc, "typ", Btyp, "cucod", B.Text("Crcode"), "cuid", CLng(B.Num("Cuid")),
+                        "no", Billno, "br", Brcod, "brid", Brid, "dt", Bdt, "tc", Tc, "typ", Btyp, "cucod", Party, "cuid", CLng(B.Num("Cuid")),
                         "name", B.Text("Cuname"), "mobile", B.Text("MobileNo"), "rc", B.Text("Rc"), "usr", Usr, "amt", B.Num("Tot"), "disamt", B.Num("Tdisamt"), "disper", Odis,
                         "offerdis", B.Num("Offerdis"), "tax", B.Num("Taxamt"), "cess", B.Num("Cess"), "cess2", B.Num("Cess2"), "coi", B.Num("Coiamt"), "add", B.Num("Addless"),
                         "cash", B.Num("CashPaid"), "bal", B.Num("Balancetopay"), "cramt", B.Num("Cramt"), "sramt", B.Num("Sramt"), "srno", B.Text("Srno"), "ratetyp", B.Int("RateType"),
@@ -134,8 +137,8 @@ Partial Public Class DBService
                             "typ", O.Int("om_typ"), "qty", O.Num("Qty"), "amt", O.Num("Amount"))
                     Next
                     Dim Sl As Integer = 0
-                    ' The sales value of each line goes to its product's sales account, its GST to the rate's sales GST
-                    ' accounts (ptxmas tx_sgstac, tx_cgstac, tx_igstac; else the sales account), as a GRN posts its tax.
+                    ' The sales value of each line, with its cess, goes to its product's sales account, its GST to the rate's
+                    ' sales GST accounts (ptxmas tx_sgstac, tx_cgstac, tx_igstac; else the sales account), as a GRN posts its tax.
                     Dim Post As New Dictionary(Of String, Double)(StringComparer.OrdinalIgnoreCase)
                     For Each L As XmlData In Lines
                         Dim Pm As DataTable = Fill(Cn, "select pm_id, pm_cod, pm_nm, coalesce(pm_un, 1) as pm_un, pm_uom, pm_srt, pm_crt, pm_wrt, pm_nrt, pm_hsn, coalesce(pm_saaccod, '') as pm_saaccod " &
@@ -171,16 +174,17 @@ Partial Public Class DBService
                         If Stid <> 0 Then
                             If Dc Then
                                 Run(Cn, "update stomas set st_qty = coalesce(st_qty, 0) - @q, st_dcqty = coalesce(st_dcqty, 0) + @q where st_id = @id", "q", Qty + Frq, "id", Stid)
-                            Else
+                            ElseIf L.Num("TRD_SHID") = 0 Then
+                                ' A line from a delivery note (TRD_SHID) took its stock when the note was made.
                                 Run(Cn, "update stomas set st_qty = coalesce(st_qty, 0) - @q where st_id = @id", "q", Qty + Frq, "id", Stid)
                             End If
                             If Lcost = 0 Then Lcost = CDbl(If(Scalar(Cn, "select coalesce(st_nrt, 0) from stomas where st_id = @id", "id", Stid), 0.0))
                         End If
-                        ' A transfer brings the stock into the branch it is made to (the bill's party code).
+                        ' A transfer brings the stock into the branch it is made to.
                         If Tfr AndAlso Run(Cn, "update stomas set st_qty = coalesce(st_qty, 0) + @q where st_id = (select st_id from stomas where st_cod = @pc and st_brcod = @to order by st_id limit 1)",
-                                "q", Qty + Frq, "pc", P("pm_cod"), "to", B.Text("Crcode")) = 0 Then
+                                "q", Qty + Frq, "pc", P("pm_cod"), "to", Party) = 0 Then
                             Run(Cn, "insert into stomas (st_cod, st_pmid, st_brcod, st_brid, st_qty, st_un, st_nrt, st_srt, st_mrp, st_dt) select @pc, @pmid, br_cod, br_id, @q, @un, @nrt, @srt, @mrp, @dt from brmas where br_cod = @to",
-                                "pc", P("pm_cod"), "pmid", CLng(P("pm_id")), "q", Qty + Frq, "un", Pmun, "nrt", Lcost, "srt", Srate, "mrp", L.Num("TRD_MRP"), "dt", Bdt, "to", B.Text("Crcode"))
+                                "pc", P("pm_cod"), "pmid", CLng(P("pm_id")), "q", Qty + Frq, "un", Pmun, "nrt", Lcost, "srt", Srate, "mrp", L.Num("TRD_MRP"), "dt", Bdt, "to", Party)
                         End If
                         Sl += 1
                         Run(Cn, "insert into " & Det & " (sd_shid, sd_brcod, sd_brid, sd_tc, sd_no, sd_dt, sd_slno, sd_pc, sd_pmid, sd_pn, sd_des, sd_typ, sd_stid, sd_qty, sd_frq, sd_un, sd_bun, sd_uom, " &
@@ -194,7 +198,7 @@ Partial Public Class DBService
                             "cess", L.Num("TRD_CESS"), "cess2", L.Num("TRD_CESS2"), "cessamt", Cess, "cessamt2", Cess2, "hsn", P("pm_hsn"), "dcsdid", CLng(L.Num("TRD_SDID")), "jobid", CLng(L.Num("TRD_JOBID")))
                         Dim Acc As String = CStr(P("pm_saaccod"))
                         If Not Post.ContainsKey(Acc) Then Post(Acc) = 0
-                        Post(Acc) += Totval - Idis
+                        Post(Acc) += Totval - Idis + Cess + Cess2
                         Dim Gst As DataRow = Fill(Cn, "select coalesce(nullif(tx_sgstac, ''), @acc::citext), coalesce(nullif(tx_cgstac, ''), @acc::citext), coalesce(nullif(tx_igstac, ''), @acc::citext) " &
                             "from (select 1) o left join ptxmas on tx_per = @per", "", New Object() {"acc", Acc, "per", Tax}).Tables(0).Rows(0)
                         For Each G As Object() In {New Object() {Gst(0), Sgst}, New Object() {Gst(1), Cgst}, New Object() {Gst(2), Igst}}
@@ -203,13 +207,12 @@ Partial Public Class DBService
                             Post(CStr(G(0))) += CDbl(G(1))
                         Next
                     Next
-                    ' Delivery notes in the bill are invoiced now.
-                    For Each L As XmlData In Lines
-                        If Btyp = 0 AndAlso L.Num("TRD_SHID") <> 0 Then
-                            Run(Cn, "update dcsalhead set sh_conflg = 1 where sh_id = @id", "id", CLng(L.Num("TRD_SHID")))
-                            Run(Cn, "update dcsaldet set sd_conflg = 1 where sd_shid = @id", "id", CLng(L.Num("TRD_SHID")))
+                    ' Delivery notes in the bill are invoiced now, each once: what they hold leaves st_dcqty.
+                    For Each Shid As Long In Lines.Select(Function(L) CLng(L.Num("TRD_SHID"))).Distinct()
+                        If Btyp = 0 AndAlso Shid <> 0 AndAlso Run(Cn, "update dcsalhead set sh_conflg = 1 where sh_id = @id and coalesce(sh_conflg, 0) = 0", "id", Shid) > 0 Then
+                            Run(Cn, "update dcsaldet set sd_conflg = 1 where sd_shid = @id", "id", Shid)
                             Run(Cn, "update stomas set st_dcqty = coalesce(st_dcqty, 0) - d.q from (select sd_stid, sum(coalesce(sd_qty, 0) + coalesce(sd_frq, 0) - coalesce(sd_retqty, 0)) as q from dcsaldet " &
-                                "where sd_shid = @id group by sd_stid) d where stomas.st_id = d.sd_stid", "id", CLng(L.Num("TRD_SHID")))
+                                "where sd_shid = @id group by sd_stid) d where stomas.st_id = d.sd_stid", "id", Shid)
                         End If
                     Next
                     If Btyp = 0 Then SalesPost(Cn, B, Salid, Billno, Brcod, Brid, Bdt, Usr, Paydet, AddlessDet, Post)
@@ -226,11 +229,14 @@ Partial Public Class DBService
     ''' <summary>
     ''' A sales bill's payments (credit: each pay row with a code, and the cash, net less the pay
     ''' rows, return and redemption, on sysc's cash account), add/less entries, and its sales voucher
-    ''' '02': the sales accounts, add/less accounts, CESS, CESS2, OFFERDIS and COI credited, the
+    ''' '02': the sales accounts, add/less accounts, offer discount and COI credited, the
     ''' payment accounts debited; COI takes up what is left between the two sides.
     ''' </summary>
     Private Sub SalesPost(ByVal Cn As NpgsqlConnection, ByVal B As XmlData, ByVal Salid As Long, ByVal Billno As String, ByVal Brcod As String, ByVal Brid As Long,
             ByVal Bdt As Date, ByVal Usr As String, ByVal Paydet As String, ByVal AddlessDet As String, ByVal Post As Dictionary(Of String, Double))
+        ' The offer discount and the redeemed points go to the settings' discount account (sy_discode) when the
+        ' books hold it, else to the first line's sales account.
+        Dim Dis As String = CStr(If(Scalar(Cn, "select ac_cod from acmas where ac_cod = (select sy_discode from sysc limit 1)"), Post.Keys.FirstOrDefault()))
         Dim Tpay As Double = 0
         For Each R As XmlData In SalesRows(Paydet)
             If R.Text("PAY_COD") = "" OrElse R.Num("PAY_AMT") = 0 Then Continue For
@@ -244,8 +250,8 @@ Partial Public Class DBService
                 "no", Billno, "dt", Bdt, "amt", Cash, "usr", Usr, "shid", Salid, "br", Brcod)
         End If
         If B.Num("Redeemed") <> 0 Then
-            Run(Cn, "insert into credit (cr_no, cr_typ, cr_dt, cr_amt, cr_cod, cr_rc, cr_qty, cr_rate, cr_shid, cr_brcod) values (@no, 0, @dt, @amt, 'RDIS', @usr, 1, 1, @shid, @br)",
-                "no", Billno, "dt", Bdt, "amt", B.Num("Redeemed"), "usr", Usr, "shid", Salid, "br", Brcod)
+            Run(Cn, "insert into credit (cr_no, cr_typ, cr_dt, cr_amt, cr_cod, cr_rc, cr_qty, cr_rate, cr_shid, cr_brcod) values (@no, 0, @dt, @amt, @cod, @usr, 1, 1, @shid, @br)",
+                "no", Billno, "dt", Bdt, "amt", B.Num("Redeemed"), "cod", Dis, "usr", Usr, "shid", Salid, "br", Brcod)
         End If
         Dim Credits As New List(Of KeyValuePair(Of String, Double))
         For Each Kv As KeyValuePair(Of String, Double) In Post
@@ -257,9 +263,7 @@ Partial Public Class DBService
                 "shid", Salid, "cod", R.Text("ac_cod"), "amt", R.Num("ac_amt"), "rem", R.Text("ac_rem"), "acid", CLng(R.Num("ac_acid")))
             Credits.Add(New KeyValuePair(Of String, Double)(R.Text("ac_cod"), R.Num("ac_amt")))
         Next
-        If B.Num("Cess") <> 0 Then Credits.Add(New KeyValuePair(Of String, Double)("CESS", B.Num("Cess")))
-        If B.Num("Cess2") <> 0 Then Credits.Add(New KeyValuePair(Of String, Double)("CESS2", B.Num("Cess2")))
-        If B.Num("Offerdis") <> 0 Then Credits.Add(New KeyValuePair(Of String, Double)("OFFERDIS", -B.Num("Offerdis")))
+        If B.Num("Offerdis") <> 0 Then Credits.Add(New KeyValuePair(Of String, Double)(Dis, -B.Num("Offerdis")))
         Dim Debits As DataTable = Fill(Cn, "select cr_cod, sum(cr_amt) as amt from credit where cr_shid = @shid and cr_brcod = @br group by cr_cod order by min(cr_id)", "",
             New Object() {"shid", Salid, "br", Brcod}).Tables(0)
         Dim Crcode As String = B.Text("Crcode")
@@ -640,12 +644,18 @@ Partial Public Class DBService
         End Try
     End Function
 
-    ''' <summary>A sales bill's lines with its head and what of each is left to return (CreditNote's recall of a bill).</summary>
+    ''' <summary>
+    ''' A sales bill's lines with its head and what of each is left to return, its returns not cancelled
+    ''' taken off (CreditNote's recall of a bill); a line with nothing left comes flagged '*' (SH_FLG), which
+    ''' the screen does not load.
+    ''' </summary>
     Public Function fvGetrecallBillFORSRT(ByVal sc As String, ByVal sBillno As String, ByVal sBrcod As String) As DataSet
-        Return GetDataSet(sc, "select h.sh_id, h.SH_CUCOD, h.SH_DISPER, h.SH_DT, h.SH_FLG, h.SH_RATETYP, d.sd_id, d.SD_PC, d.SD_PN, d.SD_TC, d.SD_QTY - coalesce((select sum(r.sd_qty) " &
-            "from sretdet r where r.sd_salsdid = d.sd_id), 0) as SD_QTY, d.SD_FRQ, d.SD_BUN, d.SD_UN, d.SD_UOM, d.SD_SRT, d.SD_MRP, d.SD_AMT, d.SD_DISPER, d.SD_DISAMT, d.SD_STPER, " &
+        Return GetDataSet(sc, "select h.sh_id, h.SH_CUCOD, h.SH_DISPER, h.SH_DT, case when coalesce(d.sd_qty, 0) + coalesce(d.sd_frq, 0) - r.q - r.f <= 0 then '*' else h.SH_FLG end as SH_FLG, " &
+            "h.SH_RATETYP, d.sd_id, d.SD_PC, d.SD_PN, d.SD_TC, d.SD_QTY - r.q as SD_QTY, d.SD_FRQ - r.f as SD_FRQ, d.SD_BUN, d.SD_UN, d.SD_UOM, d.SD_SRT, d.SD_MRP, d.SD_AMT, d.SD_DISPER, d.SD_DISAMT, d.SD_STPER, " &
             "d.SD_TAXAMT, d.SD_CESS, d.SD_CESS2, d.SD_CESSAMT, d.SD_LCOST, d.SD_STID, 0 as SD_promodisper, p.PM_BARCODE, h.sh_amt as p_billamt, '' as p_lmcod, 0 as p_lmid, " &
             "0 as p_pointamt from salhead h join saldet d on d.sd_shid = h.sh_id left join promas p on p.pm_id = d.sd_pmid " &
+            "cross join lateral (select coalesce(sum(x.sd_qty), 0) as q, coalesce(sum(x.sd_frq), 0) as f from sretdet x where x.sd_salsdid = d.sd_id " &
+            "and not exists (select 1 from srethead y where y.sh_id = x.sd_shid and y.sh_flg = 'C')) r " &
             "where h.sh_no = @no and h.sh_brcod = @br and coalesce(h.sh_flg, '') <> 'C' order by d.sd_slno", "no", Trim(sBillno), "br", Trim(sBrcod))
     End Function
 

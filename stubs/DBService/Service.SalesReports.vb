@@ -168,6 +168,8 @@ Partial Public Class DBService
     ' The sales lines of the period and branch with their bill, product and customer (h, d, p, a), for the analysis reports below.
     Private Const SalesLines As String = "from salhead h join saldet d on d.sd_shid = h.sh_id left join promas p on p.pm_id = d.sd_pmid left join acmas a on a.ac_cod = h.sh_cucod " &
         "where h.sh_dt >= @f and h.sh_dt < @t and (@bc = '' or h.sh_brcod = @bc) "
+    ' A bill without a customer code stands under its own name (the bills with one, under their code).
+    Private Const NoCustomer As String = "case when coalesce(h.sh_cucod, '') = '' then coalesce(h.sh_name, '') end"
     Private Const LineSums As String = "sum(d.sd_qty / coalesce(nullif(d.sd_un, 0), 1)) as ""Qty"", sum(" & LineValue & ") as ""Sales"", sum(" & LineCost & ") as ""Cost"", " &
         "sum(" & LineValue & " - " & LineCost & ") as ""Profit"""
 
@@ -184,7 +186,7 @@ Partial Public Class DBService
     Public Function fvGetProCusMthsales(ByVal Scon As String, ByVal Dtfr As String, ByVal Dtto As String, ByVal Brcod As String, ByVal Wusr As String, ByVal wpwd As String) As DataSet
         Return GetDataSet(SalesCon(Scon), "select d.sd_pn as ""Product"", coalesce(max(a.ac_nm), max(nullif(h.sh_name, '')), h.sh_cucod) as ""Customer"", " &
             "to_char(date_trunc('month', h.sh_dt), 'Mon-YYYY') as ""Month"", sum(d.sd_qty / coalesce(nullif(d.sd_un, 0), 1)) as ""Qty"", sum(" & LineValue & ") as ""Amount"" " &
-            SalesLines & "group by d.sd_pn, h.sh_cucod, date_trunc('month', h.sh_dt) order by d.sd_pn, 2, date_trunc('month', h.sh_dt)",
+            SalesLines & "group by d.sd_pn, h.sh_cucod, " & NoCustomer & ", date_trunc('month', h.sh_dt) order by d.sd_pn, 2, date_trunc('month', h.sh_dt)",
             "f", StmDate(Dtfr), "t", StmDate(Dtto).AddDays(1), "bc", Trim(Brcod))
     End Function
 
@@ -217,7 +219,7 @@ Partial Public Class DBService
     ''' <summary>Customer Wise GP: sales, cost and profit per customer.</summary>
     Public Function fvGetCUSWISEGP(ByVal Scon As String, ByVal Dtfr As String, ByVal Dtto As String, ByVal Brcod As String, ByVal wusr As String, ByVal wpwd As String) As DataSet
         Return GetDataSet(SalesCon(Scon), "select coalesce(h.sh_cucod, '') as ""Code"", coalesce(max(a.ac_nm), max(nullif(h.sh_name, '')), h.sh_cucod) as ""Customer"", " & LineSums & " " & SalesLines &
-            "group by h.sh_cucod order by 2",
+            "group by h.sh_cucod, " & NoCustomer & " order by 2",
             "f", StmDate(Dtfr), "t", StmDate(Dtto).AddDays(1), "bc", Trim(Brcod))
     End Function
 

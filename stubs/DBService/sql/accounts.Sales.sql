@@ -115,7 +115,8 @@ create table saldet (
     sd_exp timestamp,
     sd_combopmid bigint,
     sd_dcsdid bigint,
-    sd_jobid bigint
+    sd_jobid bigint,
+    sd_entry bigint default nextval('stock_entry')
 );
 
 create table credit (

@@ -146,3 +146,7 @@ create table mactbl (
     m_id citext primary key,
     m_logouttime timestamp
 );
+
+-- The order the stock lines were entered in, across their tables (sd_entry, rd_entry, ad_entry): the
+-- stock reports order a day's movements by it.
+create sequence stock_entry;
