@@ -327,7 +327,7 @@ Partial Public Class DBService
     End Function
 
     ' A purchase order (lpohead h) not received in full: a line of it has more ordered than its GRNs received.
-    Friend Const LpoOpen As String = "exists (select 1 from lpodet o where o.bi_vno = h.bi_vno and coalesce(o.bi_qty, 0) + coalesce(o.bi_frq, 0) - coalesce(o.bi_rqty, 0) > 0)"
+    Private Const LpoOpen As String = "exists (select 1 from lpodet o where o.bi_vno = h.bi_vno and coalesce(o.bi_qty, 0) + coalesce(o.bi_frq, 0) - coalesce(o.bi_rqty, 0) > 0)"
 
     ''' <summary>The branch's pending purchase orders, not received in full (BI_DT, BI_VNO, SU_NM, BI_REM).</summary>
     Public Function fvGetTLPOPending(ByVal sc As String, ByVal BRCOD As String) As DataSet
