@@ -154,7 +154,8 @@ Partial Public Class DBService
                         Dim Srate As Double = L.Num("TRD_SRT") / Bun * Pmun
                         If Not Dc AndAlso Incl = 1 Then Srate = Math.Round(Srate / (100 + Tax) * 100, 2)
                         Dim Totval As Double = Math.Round(Srate * Qty / Pmun, Decpos)
-                        Dim Idis As Double = Math.Round(Totval * (L.Num("TRD_DIS") + Odis) / 100, Decpos)
+                        ' The line's discount as the screen reckoned it (Billing folds a loyalty member's % into it), else from the rates.
+                        Dim Idis As Double = If(L.Text("TRD_DISAMT") <> "", L.Num("TRD_DISAMT"), Math.Round(Totval * (L.Num("TRD_DIS") + Odis) / 100, Decpos))
                         Dim Itax As Double = Math.Round((Totval - Idis) * Tax / 100, Decpos)
                         Dim Cess As Double = Math.Round((Totval - Idis) * L.Num("TRD_CESS") / 100, Decpos)
                         Dim Cess2 As Double = Math.Round(L.Num("TRD_CESS2") * Qty, Decpos)

@@ -62,9 +62,10 @@ Public Class LoyaltyTests
                        Finally
                            Ui.CloseModalForms = False
                        End Try
-                       Dim bill = T2.Q("select h.sh_amt, h.sh_disamt from salhead h join saldet d on d.sd_shid = h.sh_id where d.sd_pc = 'L46A' order by h.sh_id desc").Rows(0)
+                       Dim bill = T2.Q("select h.sh_amt, h.sh_disamt, d.sd_disamt from salhead h join saldet d on d.sd_shid = h.sh_id where d.sd_pc = 'L46A' order by h.sh_id desc").Rows(0)
                        Assert.Equal(40.0, CDbl(bill("sh_amt")))
                        Assert.Equal(2.0, CDbl(bill("sh_disamt")))
+                       Assert.Equal(2.0, CDbl(bill("sd_disamt")))
                    Finally
                        Assert.True(Srv.fbUPDAquery(m_Constring, "update sysc set sy_cusloy = " & was, "", ""))
                        Ui.CloseModalForms = True
