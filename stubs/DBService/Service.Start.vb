@@ -37,7 +37,7 @@ Partial Public Class DBService
             "SY_maxcashdisper, SY_mAXCashDisamt, SY_CashDiscountinBill, SY_ll, SY_ADHOC, SY_CLSTKCAL, SY_CASHGRP, SY_BCCODE, SY_DISCODE, " &
             "SY_OPCODE, SY_CLCODE, SY_PNLCODE, sy_backdays, SY_mrpamt, SY_PS, SY_NL, SY_topmar, SY_Tmpdir, SY_MUL, SY_PL, SY_SKP, SY_SKA, " &
             "SY_LOCK, SY_Ls, SY_VNN, SY_SS, SY_CS, SY_ACSD, SY_ACED, SY_ACLSD, SY_ACLED, SY_pro, SY_BRACCT, SY_BRANCH, SY_BOUT, SY_POUT, " &
-            "SY_god, SY_partno, SY_qrcode, SY_QTYPOS, SY_rouoff, SY_tax, SY_BA, SY_CA, SY_CD, SY_PR, SY_SA, SY_SD from sysc")
+            "SY_god, SY_partno, SY_qrcode, SY_QTYPOS, SY_rouoff, SY_tax, SY_BA, SY_CA, SY_CD, SY_PR, SY_SA, SY_SD, SY_PRINTER from sysc")
     End Function
 
     ''' <summary>The branch of that code; an empty table when there is none.</summary>

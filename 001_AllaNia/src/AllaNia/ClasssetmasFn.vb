@@ -107,7 +107,7 @@ Public Class ClasssetmasFn
             Else
                 SYdata.Discountinbilling = True
             End If
-            If rnull(DS.Tables(0).Rows(0).Item("SY_NL")) = 0 Then
+            If rnull(DS.Tables(0).Rows(0).Item("SY_PL")) = 0 Then
                 SYdata.FreeinBilling = False
             Else
                 SYdata.FreeinBilling = True
@@ -123,8 +123,7 @@ Public Class ClasssetmasFn
                 SYdata.MultiVoucher = False
             End If
 
-            SYdata.Linestobeprinted = Val(rnull(DS.Tables(0).Rows(0).Item("SY_PL")))
-            ' SY_NL feeds both the FreeinBilling flag above and this line count.
+            SYdata.Linestobeprinted = Val(rnull(DS.Tables(0).Rows(0).Item("SY_NL")))
             SYdata.TotalLines = Val(rnull(DS.Tables(0).Rows(0).Item("SY_NL")))
             ' Flags compared with "0" work the other way: anything but "0", including an empty
             ' value, means on.
@@ -208,6 +207,7 @@ Public Class ClasssetmasFn
 
             SYdata.SundryCreditorsGroup = Trim((RnullS(DS.Tables(0).Rows(0).Item("SY_CD"))))
             SYdata.BankGroup = Trim((RnullS(DS.Tables(0).Rows(0).Item("SY_BA"))))
+            SYdata.PrinterName = Trim((RnullS(DS.Tables(0).Rows(0).Item("SY_PRINTER"))))
             SYdata.Tax = rnull(DS.Tables(0).Rows(0).Item("SY_tax"))
             SYdata.Godown = rnull(DS.Tables(0).Rows(0).Item("SY_god"))
 
