@@ -78,9 +78,9 @@ Public Class LoyaltyMas
         TxtBranch.Text = Trim(RnullS(Freedata.LMBRCOD))
         TxtLtyp.Text = IIf(Freedata.LmLtyp = 0, "", Freedata.LmLtyp)
         TxtEmpcod.Text = Trim(RnullS(Freedata.LMEMPCOD))
-        DtpDob.Checked = Freedata.LmDob.Year > 1
+        DtpDob.Checked = Freedata.LmDob.Year > 1900
         If DtpDob.Checked Then DtpDob.Value = Freedata.LmDob
-        DtpWob.Checked = Freedata.LmWob.Year > 1
+        DtpWob.Checked = Freedata.LmWob.Year > 1900
         If DtpWob.Checked Then DtpWob.Value = Freedata.LmWob
         CmbGender.SelectedIndex = Freedata.LmGender
         CmbMstatus.SelectedIndex = Freedata.LmMstatus
