@@ -11,10 +11,16 @@ Public Class Redeem
     Dim RepData As New ClassSalesMan
     Dim Repdatafn As New ClassSalesManFn
     Dim Balance As Double
+    Dim Refused As String
 
     Private Sub Redeem_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Srv.Url = m_URL
         ClearAll()
+    End Sub
+
+    Private Sub Redeem_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        Me.AutoValidate = Windows.Forms.AutoValidate.Disable
+        e.Cancel = False
     End Sub
 
     Private Sub ClearAll()
@@ -25,14 +31,20 @@ Public Class Redeem
         TxtAmt.Text = ""
         Csrdata.LmExist = False
         Balance = 0
+        Refused = ""
     End Sub
 
     Private Sub TxtMobile_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtMobile.Validating
+        If ActiveControl Is btnexit Then Exit Sub
         If Len(Trim(TxtMobile.Text)) = 0 Then Exit Sub
+        ' Mono validates the box again whenever the main window is activated, as when the message below
+        ' closes: a member already refused is refused again without another message.
+        If Trim(TxtMobile.Text) = Refused Then e.Cancel = True : Exit Sub
         Csrdata.LmExist = False
         Csrdatafn.GetLoyaltyMas(Trim(TxtMobile.Text), 1, Csrdata)
         If Not Csrdata.LmExist Then Csrdatafn.GetLoyaltyMas(Trim(TxtMobile.Text), 0, Csrdata)
         If Not Csrdata.LmExist Or Csrdata.LMINACTIVE = 1 Then
+            Refused = Trim(TxtMobile.Text)
             MsgBox("Member not found")
             LblName.Text = "" : LblBalance.Text = ""
             e.Cancel = True
