@@ -256,6 +256,9 @@ Public Class CRNote
                  RnullS(dr.Item("le_rem")), dr.Item("le_cdt"), RnullS(dr.Item("le_flg")), RnullS(dr.Item("le_pc")), RnullS(dr.Item("pr_nm")),
                    RnullS(dr.Item("ac_untyp")), RnullS(dr.Item("le_rc")))
             Next
+            ' Under Mono the grid's own new row loses the first line typed into it (entering it adds a blank
+            ' row and moves the cursor down), so the table keeps a blank last row instead.
+            Acdt.Rows.Add() : Acdt.DefaultView.AllowNew = False
 
             DgvVehicle.DataSource = Acdt
             DgvVehicle.EnableHeadersVisualStyles = False
@@ -360,14 +363,12 @@ Public Class CRNote
 
                 ' Rows without an account code are left out of the total, even if an amount was
                 ' typed.
-                ' Serial numbers are renumbered from 1 in display order on every recalculation; only
-                ' lines with a code get one (under Mono, writing a cell of the new row, or of the blank
-                ' rows its grid adds on entering that row, throws).
                 If Len(Trim(RnullS(Row.Cells("le_cod").Value))) <> 0 Then
                     amt = rnull(Row.Cells("le_amt").Value)
                     tot_amt = tot_amt + amt
-                    Row.Cells("le_sn").Value = rowindex
                 End If
+                ' Serial numbers are renumbered from 1 in display order on every recalculation.
+                Row.Cells("le_sn").Value = rowindex
 
             Next
 
@@ -684,6 +685,8 @@ Nextrec:
         On Error Resume Next
         ' The amount is re-formatted to the configured number of decimals as soon as editing ends.
         If DgvVehicle.CurrentCell.ColumnIndex = 3 Then DgvVehicle.Item(3, e.RowIndex).Value = TransformN(rnull(DgvVehicle.Item(3, e.RowIndex).Value), 12, m_IDecpos, True)
+        ' The total follows each line as it is entered: Mono's grid raises no RowValidating.
+        Call Calc_Total()
         ' Enter commits the edit and moves down. Tab followed by Up therefore moves one cell right
         ' on the same row.
         If e.ColumnIndex >= 2 And e.ColumnIndex < LastCol Then
@@ -695,6 +698,11 @@ Nextrec:
             SendKeys.Send("{Up}")
             SendKeys.Send("{RIGHT}")
         End If
+    End Sub
+
+    ''' <summary>Typing into the blank last row gives the grid the next blank row, which Enter moves down to.</summary>
+    Private Sub DgvVehicle_CellBeginEdit(sender As Object, e As System.Windows.Forms.DataGridViewCellCancelEventArgs) Handles DgvVehicle.CellBeginEdit
+        If e.RowIndex = Acdt.Rows.Count - 1 Then Acdt.Rows.Add()
     End Sub
 
     Private Sub DgvVehicle_CellEnter(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DgvVehicle.CellEnter

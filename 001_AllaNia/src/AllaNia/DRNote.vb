@@ -255,6 +255,9 @@ Public Class DRNote
                 Dim mRowS As DataRowCollection = Acdt.Rows
                 mRowS.Add(rnull(dr1("le_sn")), RnullS(dr1("le_cod")), RnullS(dr1("ac_nm")), TransformN(rnull(dr1("le_amt")), 12, m_IDecpos, True), RnullS(dr1("le_rem")), dr1("le_cdt"), RnullS(dr1("le_flg")), RnullS(dr1("le_pc")), RnullS(dr1("pr_nm")), RnullS(dr1("ac_untyp")), RnullS(dr1("le_rc")))
             Next
+            ' Under Mono the grid's own new row loses the first line typed into it (entering it adds a blank
+            ' row and moves the cursor down), so the table keeps a blank last row instead.
+            Acdt.Rows.Add() : Acdt.DefaultView.AllowNew = False
             DgvVehicle.DataSource = Acdt
             DgvVehicle.EnableHeadersVisualStyles = False
             DgvVehicle.ColumnHeadersDefaultCellStyle.BackColor = Color.SteelBlue
@@ -365,13 +368,12 @@ Public Class DRNote
             Dim mnetsum As Double = 0
             For Each objrow As DataGridViewRow In DgvVehicle.Rows
                 i = i + 1
-                ' Only lines with a code are numbered: under Mono, the blank rows its grid adds on entering
-                ' the new row (and the new row itself) throw when written.
                 If Len(Trim(RnullS(objrow.Cells("le_cod").Value))) <> 0 Then
                     mrate = rnull(objrow.Cells("le_amt").Value)
                     mnetsum = mnetsum + (mrate)
-                    objrow.Cells("le_sn").Value = i
                 End If
+
+                objrow.Cells("le_sn").Value = i
 
             Next
             LblTotal.Text = TransformN(mnetsum, 12, m_IDecpos, True)
@@ -682,6 +684,8 @@ NxRec:
         If DgvVehicle.CurrentCell.ColumnIndex = 3 Then
             DgvVehicle.Item(3, e.RowIndex).Value = TransformN(rnull(DgvVehicle.Item(3, e.RowIndex).Value), 12, m_IDecpos, True)
         End If
+        ' The total follows each line as it is entered: Mono's grid raises no RowValidating.
+        Calc_Total()
         ' Ending an edit with Enter has already moved the grid down a row. Up brings the cursor
         ' back so entry goes across the line; the last column goes Home instead to start the next
         ' line.
@@ -695,6 +699,10 @@ NxRec:
             SendKeys.Send("{Up}")
             SendKeys.Send("{RIGHT}")
         End If
+    End Sub
+    ''' <summary>Typing into the blank last row gives the grid the next blank row, which Enter moves down to.</summary>
+    Private Sub DgvVehicle_CellBeginEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs) Handles DgvVehicle.CellBeginEdit
+        If e.RowIndex = Acdt.Rows.Count - 1 Then Acdt.Rows.Add()
     End Sub
     Private Sub DgvVehicle_CellEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DgvVehicle.CellEnter
         Try
