@@ -215,7 +215,7 @@ Partial Class DispatchUpdater
         Me.DtpDtf.CalendarMonthBackground = System.Drawing.Color.WhiteSmoke
         Me.DtpDtf.DropDownAlign = System.Windows.Forms.LeftRightAlignment.Right
         Me.DtpDtf.Font = New System.Drawing.Font("Segoe UI Semibold", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.DtpDtf.Format = System.Windows.Forms.DateTimePickerFormat.Custom
+        Me.DtpDtf.Format = System.Windows.Forms.DateTimePickerFormat.Short
         Me.DtpDtf.Location = New System.Drawing.Point(436, 19)
         Me.DtpDtf.Name = "DtpDtf"
         Me.DtpDtf.RightToLeft = System.Windows.Forms.RightToLeft.No
@@ -229,7 +229,7 @@ Partial Class DispatchUpdater
         Me.DtpTo.CalendarMonthBackground = System.Drawing.Color.WhiteSmoke
         Me.DtpTo.DropDownAlign = System.Windows.Forms.LeftRightAlignment.Right
         Me.DtpTo.Font = New System.Drawing.Font("Segoe UI Semibold", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.DtpTo.Format = System.Windows.Forms.DateTimePickerFormat.Custom
+        Me.DtpTo.Format = System.Windows.Forms.DateTimePickerFormat.Short
         Me.DtpTo.Location = New System.Drawing.Point(670, 14)
         Me.DtpTo.Name = "DtpTo"
         Me.DtpTo.RightToLeft = System.Windows.Forms.RightToLeft.No

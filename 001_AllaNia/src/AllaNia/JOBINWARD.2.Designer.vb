@@ -327,7 +327,7 @@ Partial Class JOBINWARD
         Me.DtpBdt.CalendarForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
         Me.DtpBdt.DropDownAlign = System.Windows.Forms.LeftRightAlignment.Right
         Me.DtpBdt.Font = New System.Drawing.Font("Segoe UI Semibold", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.DtpBdt.Format = System.Windows.Forms.DateTimePickerFormat.Custom
+        Me.DtpBdt.Format = System.Windows.Forms.DateTimePickerFormat.Short
         Me.DtpBdt.Location = New System.Drawing.Point(254, 38)
         Me.DtpBdt.Name = "DtpBdt"
         Me.DtpBdt.RightToLeft = System.Windows.Forms.RightToLeft.No

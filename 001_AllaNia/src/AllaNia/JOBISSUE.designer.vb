@@ -285,7 +285,7 @@ Partial Class JOBISSUE
         Me.DtpOrdt.CalendarForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
         Me.DtpOrdt.DropDownAlign = System.Windows.Forms.LeftRightAlignment.Right
         Me.DtpOrdt.Font = New System.Drawing.Font("Segoe UI Semibold", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.DtpOrdt.Format = System.Windows.Forms.DateTimePickerFormat.Custom
+        Me.DtpOrdt.Format = System.Windows.Forms.DateTimePickerFormat.Short
         Me.DtpOrdt.Location = New System.Drawing.Point(303, 35)
         Me.DtpOrdt.Name = "DtpOrdt"
         Me.DtpOrdt.RightToLeft = System.Windows.Forms.RightToLeft.No

@@ -200,7 +200,7 @@ Partial Class LocReturn
         Me.DtpOrdt.DropDownAlign = System.Windows.Forms.LeftRightAlignment.Right
         Me.DtpOrdt.Enabled = False
         Me.DtpOrdt.Font = New System.Drawing.Font("Segoe UI Semibold", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.DtpOrdt.Format = System.Windows.Forms.DateTimePickerFormat.Custom
+        Me.DtpOrdt.Format = System.Windows.Forms.DateTimePickerFormat.Short
         Me.DtpOrdt.Location = New System.Drawing.Point(92, 71)
         Me.DtpOrdt.Name = "DtpOrdt"
         Me.DtpOrdt.RightToLeft = System.Windows.Forms.RightToLeft.No
