@@ -2,6 +2,18 @@ Namespace allaNia
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class BillEdit
     Inherits System.Windows.Forms.Form
+    Friend WithEvents LblNetCap As System.Windows.Forms.Label
+    Friend WithEvents LblCdisCap As System.Windows.Forms.Label
+    Friend WithEvents LblDisCap As System.Windows.Forms.Label
+    Friend WithEvents LblTotCap As System.Windows.Forms.Label
+    Friend WithEvents LblDisamtCap As System.Windows.Forms.Label
+    Friend WithEvents LblDisperCap As System.Windows.Forms.Label
+    Friend WithEvents LblOrdnoCap As System.Windows.Forms.Label
+    Friend WithEvents LblOrdtCap As System.Windows.Forms.Label
+    Friend WithEvents LblFormatCap As System.Windows.Forms.Label
+    Friend WithEvents LblMobCap As System.Windows.Forms.Label
+    Friend WithEvents LblCusCap As System.Windows.Forms.Label
+    Friend WithEvents LblBillnoCap As System.Windows.Forms.Label
 
     'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _
@@ -155,6 +167,10 @@ Partial Class BillEdit
         Me.Label53 = New System.Windows.Forms.Label()
         Me.TxtAdd = New System.Windows.Forms.TextBox()
         Me.Label24 = New System.Windows.Forms.Label()
+        Me.LblNetCap = New System.Windows.Forms.Label()
+        Me.LblCdisCap = New System.Windows.Forms.Label()
+        Me.LblDisCap = New System.Windows.Forms.Label()
+        Me.LblTotCap = New System.Windows.Forms.Label()
         Me.PanelStock = New System.Windows.Forms.Panel()
         Me.Label17 = New System.Windows.Forms.Label()
         Me.LblPack1 = New System.Windows.Forms.Label()
@@ -177,6 +193,14 @@ Partial Class BillEdit
         Me.Label34 = New System.Windows.Forms.Label()
         Me.TxtMob = New System.Windows.Forms.TextBox()
         Me.Label33 = New System.Windows.Forms.Label()
+        Me.LblDisamtCap = New System.Windows.Forms.Label()
+        Me.LblDisperCap = New System.Windows.Forms.Label()
+        Me.LblOrdnoCap = New System.Windows.Forms.Label()
+        Me.LblOrdtCap = New System.Windows.Forms.Label()
+        Me.LblFormatCap = New System.Windows.Forms.Label()
+        Me.LblMobCap = New System.Windows.Forms.Label()
+        Me.LblCusCap = New System.Windows.Forms.Label()
+        Me.LblBillnoCap = New System.Windows.Forms.Label()
         Me.TxtIdisamt = New System.Windows.Forms.TextBox()
         Me.TxtRc = New System.Windows.Forms.TextBox()
         Me.LblBranch = New System.Windows.Forms.TextBox()
@@ -220,7 +244,7 @@ Partial Class BillEdit
         Me.CmbRtyp.ForeColor = System.Drawing.Color.MidnightBlue
         Me.CmbRtyp.FormattingEnabled = True
         Me.CmbRtyp.Items.AddRange(New Object() {"Retail", "Wholesale", "Contract"})
-        Me.CmbRtyp.Location = New System.Drawing.Point(226, 17)
+        Me.CmbRtyp.Location = New System.Drawing.Point(481, 78)
         Me.CmbRtyp.Name = "CmbRtyp"
         Me.CmbRtyp.Size = New System.Drawing.Size(162, 27)
         Me.CmbRtyp.TabIndex = 2
@@ -233,7 +257,7 @@ Partial Class BillEdit
         Me.DtpOrdt.Font = New System.Drawing.Font("Segoe UI Semibold", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.DtpOrdt.CustomFormat = "dd/MM/yyyy"
         Me.DtpOrdt.Format = System.Windows.Forms.DateTimePickerFormat.Custom
-        Me.DtpOrdt.Location = New System.Drawing.Point(855, 38)
+        Me.DtpOrdt.Location = New System.Drawing.Point(880, 109)
         Me.DtpOrdt.Name = "DtpOrdt"
         Me.DtpOrdt.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.DtpOrdt.Size = New System.Drawing.Size(121, 23)
@@ -248,10 +272,10 @@ Partial Class BillEdit
         Me.TxtShip1.Font = New System.Drawing.Font("Calibri", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.TxtShip1.ForeColor = System.Drawing.Color.RoyalBlue
         Me.TxtShip1.HideSelection = False
-        Me.TxtShip1.Location = New System.Drawing.Point(398, 53)
+        Me.TxtShip1.Location = New System.Drawing.Point(481, 109)
         Me.TxtShip1.MaxLength = 50
         Me.TxtShip1.Name = "TxtShip1"
-        Me.TxtShip1.Size = New System.Drawing.Size(455, 23)
+        Me.TxtShip1.Size = New System.Drawing.Size(300, 23)
         Me.TxtShip1.TabIndex = 4
         '
         'LblBranchCap
@@ -259,7 +283,7 @@ Partial Class BillEdit
         Me.LblBranchCap.AutoSize = True
         Me.LblBranchCap.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LblBranchCap.ForeColor = System.Drawing.Color.Black
-        Me.LblBranchCap.Location = New System.Drawing.Point(36, 15)
+        Me.LblBranchCap.Location = New System.Drawing.Point(20, 83)
         Me.LblBranchCap.Name = "LblBranchCap"
         Me.LblBranchCap.Size = New System.Drawing.Size(42, 17)
         Me.LblBranchCap.TabIndex = 32
@@ -274,27 +298,27 @@ Partial Class BillEdit
         Me.TxtShip3.Font = New System.Drawing.Font("Calibri", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.TxtShip3.ForeColor = System.Drawing.Color.RoyalBlue
         Me.TxtShip3.HideSelection = False
-        Me.TxtShip3.Location = New System.Drawing.Point(398, 101)
+        Me.TxtShip3.Location = New System.Drawing.Point(481, 167)
         Me.TxtShip3.MaxLength = 50
         Me.TxtShip3.Name = "TxtShip3"
-        Me.TxtShip3.Size = New System.Drawing.Size(455, 23)
+        Me.TxtShip3.Size = New System.Drawing.Size(300, 23)
         Me.TxtShip3.TabIndex = 6
         '
         'txtorderno
         '
-        Me.txtorderno.Location = New System.Drawing.Point(8, 8)
+        Me.txtorderno.Location = New System.Drawing.Point(880, 138)
         Me.txtorderno.Name = "txtorderno"
-        Me.txtorderno.Size = New System.Drawing.Size(120, 22)
+        Me.txtorderno.Size = New System.Drawing.Size(121, 22)
         '
         'LblCrcode
         '
         Me.LblCrcode.BackColor = System.Drawing.Color.WhiteSmoke
         Me.LblCrcode.Font = New System.Drawing.Font("Segoe UI Semibold", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LblCrcode.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
-        Me.LblCrcode.Location = New System.Drawing.Point(227, 41)
+        Me.LblCrcode.Location = New System.Drawing.Point(234, 109)
         Me.LblCrcode.Name = "LblCrcode"
         Me.LblCrcode.ReadOnly = True
-        Me.LblCrcode.Size = New System.Drawing.Size(256, 23)
+        Me.LblCrcode.Size = New System.Drawing.Size(224, 23)
         Me.LblCrcode.TabIndex = 3
         Me.LblCrcode.TabStop = False
         Me.Controls.Add(Me.LblCrcode)
@@ -306,10 +330,13 @@ Partial Class BillEdit
         Me.PanelMain.AccessibleName = ""
         Me.PanelMain.BackColor = System.Drawing.Color.White
         Me.PanelMain.Controls.Add(Me.BtnSub)
-        Me.PanelMain.Controls.Add(Me.Label19)
         Me.PanelMain.Controls.Add(Me.PanelStock)
         Me.PanelMain.Controls.Add(Me.TxtAdd)
         Me.PanelMain.Controls.Add(Me.Label24)
+        Me.PanelMain.Controls.Add(Me.LblNetCap)
+        Me.PanelMain.Controls.Add(Me.LblCdisCap)
+        Me.PanelMain.Controls.Add(Me.LblDisCap)
+        Me.PanelMain.Controls.Add(Me.LblTotCap)
         Me.PanelMain.Controls.Add(Me.BtnAddLess)
         Me.PanelMain.Controls.Add(Me.CmdCust)
         Me.PanelMain.Controls.Add(Me.BtnCopy)
@@ -334,7 +361,7 @@ Partial Class BillEdit
         '
         'TxtBillno
         '
-        Me.TxtBillno.Location = New System.Drawing.Point(8, 8)
+        Me.TxtBillno.Location = New System.Drawing.Point(108, 24)
         Me.TxtBillno.Name = "TxtBillno"
         Me.TxtBillno.TabIndex = 1
         Me.TxtBillno.Size = New System.Drawing.Size(120, 22)
@@ -344,7 +371,7 @@ Partial Class BillEdit
         '
         Me.CmbCopyFormat.Font = New System.Drawing.Font("Segoe UI Semibold", 9.0!, System.Drawing.FontStyle.Bold)
         Me.CmbCopyFormat.FormattingEnabled = True
-        Me.CmbCopyFormat.Location = New System.Drawing.Point(590, 14)
+        Me.CmbCopyFormat.Location = New System.Drawing.Point(880, 80)
         Me.CmbCopyFormat.Name = "CmbCopyFormat"
         Me.CmbCopyFormat.Size = New System.Drawing.Size(121, 23)
         Me.CmbCopyFormat.TabIndex = 16
@@ -358,10 +385,10 @@ Partial Class BillEdit
         Me.TxtShip2.Font = New System.Drawing.Font("Calibri", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.TxtShip2.ForeColor = System.Drawing.Color.RoyalBlue
         Me.TxtShip2.HideSelection = False
-        Me.TxtShip2.Location = New System.Drawing.Point(398, 79)
+        Me.TxtShip2.Location = New System.Drawing.Point(481, 138)
         Me.TxtShip2.MaxLength = 50
         Me.TxtShip2.Name = "TxtShip2"
-        Me.TxtShip2.Size = New System.Drawing.Size(455, 23)
+        Me.TxtShip2.Size = New System.Drawing.Size(300, 23)
         Me.TxtShip2.TabIndex = 5
         '
         'Lbltot
@@ -424,7 +451,7 @@ Partial Class BillEdit
         '
         'TxtDisper
         '
-        Me.TxtDisper.Location = New System.Drawing.Point(268, 8)
+        Me.TxtDisper.Location = New System.Drawing.Point(1100, 80)
         Me.TxtDisper.Name = "TxtDisper"
         Me.TxtDisper.Size = New System.Drawing.Size(120, 22)
         '
@@ -597,7 +624,6 @@ Partial Class BillEdit
         '
         'GrpCopy
         '
-        Me.GrpCopy.Controls.Add(Me.Label34)
         Me.GrpCopy.BackColor = System.Drawing.Color.White
         Me.GrpCopy.Controls.Add(Me.LblCopyBranch)
         Me.GrpCopy.Controls.Add(Me.TxtCopybranch)
@@ -918,6 +944,7 @@ Partial Class BillEdit
         Me.AltCash.Controls.Add(Me.TxtSod)
         Me.AltCash.Controls.Add(Me.DgvPay)
         Me.AltCash.Controls.Add(Me.CmbType)
+        Me.AltCash.Controls.Add(Me.Label19)
         Me.AltCash.Controls.Add(Me.Label20)
         Me.AltCash.Controls.Add(Me.Lblredeemed)
         Me.AltCash.Controls.Add(Me.FraRedeem)
@@ -1629,6 +1656,42 @@ Partial Class BillEdit
         Me.TxtAdd.TabStop = False
         Me.TxtAdd.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
+        'LblTotCap
+        '
+        Me.LblTotCap.AutoSize = True
+        Me.LblTotCap.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LblTotCap.ForeColor = System.Drawing.Color.Black
+        Me.LblTotCap.Location = New System.Drawing.Point(837, 484)
+        Me.LblTotCap.Name = "LblTotCap"
+        Me.LblTotCap.Text = "Total"
+        '
+        'LblDisCap
+        '
+        Me.LblDisCap.AutoSize = True
+        Me.LblDisCap.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LblDisCap.ForeColor = System.Drawing.Color.Black
+        Me.LblDisCap.Location = New System.Drawing.Point(837, 512)
+        Me.LblDisCap.Name = "LblDisCap"
+        Me.LblDisCap.Text = "Discount"
+        '
+        'LblCdisCap
+        '
+        Me.LblCdisCap.AutoSize = True
+        Me.LblCdisCap.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LblCdisCap.ForeColor = System.Drawing.Color.Black
+        Me.LblCdisCap.Location = New System.Drawing.Point(1049, 512)
+        Me.LblCdisCap.Name = "LblCdisCap"
+        Me.LblCdisCap.Text = "Cash Discount"
+        '
+        'LblNetCap
+        '
+        Me.LblNetCap.AutoSize = True
+        Me.LblNetCap.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LblNetCap.ForeColor = System.Drawing.Color.Black
+        Me.LblNetCap.Location = New System.Drawing.Point(1049, 542)
+        Me.LblNetCap.Name = "LblNetCap"
+        Me.LblNetCap.Text = "Net Amount"
+        '
         'Label24
         '
         Me.Label24.AutoSize = True
@@ -1783,7 +1846,7 @@ Partial Class BillEdit
         '
         Me.CmbBtyp.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.CmbBtyp.Items.AddRange(New Object() {"Sales", "Branch Transfer", "DC"})
-        Me.CmbBtyp.Location = New System.Drawing.Point(398, 8)
+        Me.CmbBtyp.Location = New System.Drawing.Point(340, 24)
         Me.CmbBtyp.Name = "CmbBtyp"
         Me.CmbBtyp.Size = New System.Drawing.Size(120, 22)
         '
@@ -1905,7 +1968,7 @@ Partial Class BillEdit
         '
         'BtnArabic
         '
-        Me.BtnArabic.Location = New System.Drawing.Point(138, 8)
+        Me.BtnArabic.Location = New System.Drawing.Point(240, 20)
         Me.BtnArabic.Name = "BtnArabic"
         Me.BtnArabic.Size = New System.Drawing.Size(80, 30)
         Me.BtnArabic.Text = "Arabic"
@@ -1955,10 +2018,10 @@ Partial Class BillEdit
         '
         Me.TxtRemark.Font = New System.Drawing.Font("Segoe UI Semibold", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.TxtRemark.ForeColor = System.Drawing.Color.Black
-        Me.TxtRemark.Location = New System.Drawing.Point(128, 94)
+        Me.TxtRemark.Location = New System.Drawing.Point(108, 167)
         Me.TxtRemark.MaxLength = 100
         Me.TxtRemark.Name = "TxtRemark"
-        Me.TxtRemark.Size = New System.Drawing.Size(711, 23)
+        Me.TxtRemark.Size = New System.Drawing.Size(350, 23)
         Me.TxtRemark.TabIndex = 24
         Me.Controls.Add(Me.TxtRemark)
         '
@@ -1967,12 +2030,13 @@ Partial Class BillEdit
         Me.Label34.AutoSize = True
         Me.Label34.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label34.ForeColor = System.Drawing.Color.Black
-        Me.Label34.Location = New System.Drawing.Point(36, 99)
+        Me.Label34.Location = New System.Drawing.Point(12, 99)
         Me.Label34.Name = "Label34"
         Me.Label34.Size = New System.Drawing.Size(54, 17)
         Me.Label34.TabIndex = 179
         Me.Label34.Text = "Remark"
         Me.Label34.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.PanelMain.Controls.Add(Me.Label34)
         '
         'TxtMob
         '
@@ -1981,29 +2045,116 @@ Partial Class BillEdit
         Me.TxtMob.Font = New System.Drawing.Font("Calibri", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.TxtMob.ForeColor = System.Drawing.Color.RoyalBlue
         Me.TxtMob.HideSelection = False
-        Me.TxtMob.Location = New System.Drawing.Point(59, 22)
+        Me.TxtMob.Location = New System.Drawing.Point(108, 196)
         Me.TxtMob.MaxLength = 20
         Me.TxtMob.Name = "TxtMob"
         Me.TxtMob.Size = New System.Drawing.Size(164, 27)
         Me.TxtMob.TabIndex = 0
-        Me.TxtMob.Visible = False
+        '
+        'LblBillnoCap
+        '
+        Me.LblBillnoCap.AutoSize = True
+        Me.LblBillnoCap.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LblBillnoCap.ForeColor = System.Drawing.Color.Black
+        Me.LblBillnoCap.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.LblBillnoCap.Location = New System.Drawing.Point(20, 27)
+        Me.LblBillnoCap.Name = "LblBillnoCap"
+        Me.LblBillnoCap.Text = "Bill No"
+        Me.Controls.Add(Me.LblBillnoCap)
+        '
+        'LblCusCap
+        '
+        Me.LblCusCap.AutoSize = True
+        Me.LblCusCap.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LblCusCap.ForeColor = System.Drawing.Color.Black
+        Me.LblCusCap.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.LblCusCap.Location = New System.Drawing.Point(12, 41)
+        Me.LblCusCap.Name = "LblCusCap"
+        Me.LblCusCap.Text = "Customer"
+        Me.PanelMain.Controls.Add(Me.LblCusCap)
+        '
+        'LblMobCap
+        '
+        Me.LblMobCap.AutoSize = True
+        Me.LblMobCap.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LblMobCap.ForeColor = System.Drawing.Color.Black
+        Me.LblMobCap.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.LblMobCap.Location = New System.Drawing.Point(12, 128)
+        Me.LblMobCap.Name = "LblMobCap"
+        Me.LblMobCap.Text = "Mobile"
+        Me.PanelMain.Controls.Add(Me.LblMobCap)
+        '
+        'LblFormatCap
+        '
+        Me.LblFormatCap.AutoSize = True
+        Me.LblFormatCap.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LblFormatCap.ForeColor = System.Drawing.Color.Black
+        Me.LblFormatCap.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.LblFormatCap.Location = New System.Drawing.Point(782, 12)
+        Me.LblFormatCap.Name = "LblFormatCap"
+        Me.LblFormatCap.Text = "Format"
+        Me.PanelMain.Controls.Add(Me.LblFormatCap)
+        '
+        'LblOrdtCap
+        '
+        Me.LblOrdtCap.AutoSize = True
+        Me.LblOrdtCap.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LblOrdtCap.ForeColor = System.Drawing.Color.Black
+        Me.LblOrdtCap.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.LblOrdtCap.Location = New System.Drawing.Point(782, 41)
+        Me.LblOrdtCap.Name = "LblOrdtCap"
+        Me.LblOrdtCap.Text = "Order Date"
+        Me.PanelMain.Controls.Add(Me.LblOrdtCap)
+        '
+        'LblOrdnoCap
+        '
+        Me.LblOrdnoCap.AutoSize = True
+        Me.LblOrdnoCap.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LblOrdnoCap.ForeColor = System.Drawing.Color.Black
+        Me.LblOrdnoCap.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.LblOrdnoCap.Location = New System.Drawing.Point(782, 70)
+        Me.LblOrdnoCap.Name = "LblOrdnoCap"
+        Me.LblOrdnoCap.Text = "Order No"
+        Me.PanelMain.Controls.Add(Me.LblOrdnoCap)
+        '
+        'LblDisperCap
+        '
+        Me.LblDisperCap.AutoSize = True
+        Me.LblDisperCap.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LblDisperCap.ForeColor = System.Drawing.Color.Black
+        Me.LblDisperCap.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.LblDisperCap.Location = New System.Drawing.Point(1007, 12)
+        Me.LblDisperCap.Name = "LblDisperCap"
+        Me.LblDisperCap.Text = "Disc %"
+        Me.PanelMain.Controls.Add(Me.LblDisperCap)
+        '
+        'LblDisamtCap
+        '
+        Me.LblDisamtCap.AutoSize = True
+        Me.LblDisamtCap.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LblDisamtCap.ForeColor = System.Drawing.Color.Black
+        Me.LblDisamtCap.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.LblDisamtCap.Location = New System.Drawing.Point(1007, 41)
+        Me.LblDisamtCap.Name = "LblDisamtCap"
+        Me.LblDisamtCap.Text = "Disc Amt"
+        Me.PanelMain.Controls.Add(Me.LblDisamtCap)
         '
         'Label33
         '
         Me.Label33.AutoSize = True
         Me.Label33.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label33.ForeColor = System.Drawing.Color.Black
-        Me.Label33.Location = New System.Drawing.Point(15, 41)
+        Me.Label33.Location = New System.Drawing.Point(12, 70)
         Me.Label33.Name = "Label33"
         Me.Label33.Size = New System.Drawing.Size(51, 17)
         Me.Label33.TabIndex = 175
-        Me.Label33.Text = "Job No"
+        Me.Label33.Text = "Salesman"
         Me.Label33.TextAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.Controls.Add(Me.Label33)
+        Me.PanelMain.Controls.Add(Me.Label33)
         '
         'TxtIdisamt
         '
-        Me.TxtIdisamt.Location = New System.Drawing.Point(658, 8)
+        Me.TxtIdisamt.Location = New System.Drawing.Point(1100, 109)
         Me.TxtIdisamt.Name = "TxtIdisamt"
         Me.TxtIdisamt.Size = New System.Drawing.Size(120, 22)
         '
@@ -2011,9 +2162,9 @@ Partial Class BillEdit
         '
         Me.TxtRc.Font = New System.Drawing.Font("Segoe UI Semibold", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.TxtRc.ForeColor = System.Drawing.Color.Black
-        Me.TxtRc.Location = New System.Drawing.Point(128, 41)
+        Me.TxtRc.Location = New System.Drawing.Point(108, 138)
         Me.TxtRc.Name = "TxtRc"
-        Me.TxtRc.Size = New System.Drawing.Size(96, 23)
+        Me.TxtRc.Size = New System.Drawing.Size(120, 23)
         Me.TxtRc.TabIndex = 4
         Me.Controls.Add(Me.TxtRc)
         '
@@ -2022,10 +2173,10 @@ Partial Class BillEdit
         Me.LblBranch.BackColor = System.Drawing.Color.WhiteSmoke
         Me.LblBranch.Font = New System.Drawing.Font("Segoe UI Semibold", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LblBranch.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
-        Me.LblBranch.Location = New System.Drawing.Point(227, 12)
+        Me.LblBranch.Location = New System.Drawing.Point(234, 80)
         Me.LblBranch.Name = "LblBranch"
         Me.LblBranch.ReadOnly = True
-        Me.LblBranch.Size = New System.Drawing.Size(261, 23)
+        Me.LblBranch.Size = New System.Drawing.Size(224, 23)
         Me.LblBranch.TabIndex = 1
         Me.LblBranch.TabStop = False
         Me.Controls.Add(Me.LblBranch)
@@ -2035,10 +2186,10 @@ Partial Class BillEdit
         Me.LblRc.BackColor = System.Drawing.Color.WhiteSmoke
         Me.LblRc.Font = New System.Drawing.Font("Segoe UI Semibold", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LblRc.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
-        Me.LblRc.Location = New System.Drawing.Point(227, 41)
+        Me.LblRc.Location = New System.Drawing.Point(234, 138)
         Me.LblRc.Name = "LblRc"
         Me.LblRc.ReadOnly = True
-        Me.LblRc.Size = New System.Drawing.Size(261, 23)
+        Me.LblRc.Size = New System.Drawing.Size(224, 23)
         Me.LblRc.TabIndex = 5
         Me.LblRc.TabStop = False
         Me.Controls.Add(Me.LblRc)
@@ -2047,10 +2198,10 @@ Partial Class BillEdit
         '
         Me.txtBranch.Font = New System.Drawing.Font("Segoe UI Semibold", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtBranch.ForeColor = System.Drawing.Color.Black
-        Me.txtBranch.Location = New System.Drawing.Point(128, 12)
+        Me.txtBranch.Location = New System.Drawing.Point(108, 80)
         Me.txtBranch.MaxLength = 3
         Me.txtBranch.Name = "txtBranch"
-        Me.txtBranch.Size = New System.Drawing.Size(96, 23)
+        Me.txtBranch.Size = New System.Drawing.Size(120, 23)
         Me.txtBranch.TabIndex = 0
         Me.txtBranch.Visible = False
         Me.Controls.Add(Me.txtBranch)
@@ -2059,9 +2210,9 @@ Partial Class BillEdit
         '
         Me.TxtCrCode.Font = New System.Drawing.Font("Segoe UI Semibold", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.TxtCrCode.ForeColor = System.Drawing.Color.Black
-        Me.TxtCrCode.Location = New System.Drawing.Point(92, 42)
+        Me.TxtCrCode.Location = New System.Drawing.Point(108, 109)
         Me.TxtCrCode.Name = "TxtCrCode"
-        Me.TxtCrCode.Size = New System.Drawing.Size(124, 23)
+        Me.TxtCrCode.Size = New System.Drawing.Size(120, 23)
         Me.TxtCrCode.TabIndex = 2
         Me.Controls.Add(Me.TxtCrCode)
         '
@@ -2125,9 +2276,12 @@ Partial Class BillEdit
         Me.Controls.Add(Me.TxtShip1)
         Me.Controls.Add(Me.TxtShip3)
         Me.Controls.Add(Me.txtorderno)
-        Me.Controls.Add(Me.PanelMain)
         Me.Controls.Add(Me.TxtShip2)
         Me.Controls.Add(Me.TxtDisper)
+        Me.Controls.Add(Me.CmbBtyp)
+        Me.Controls.Add(Me.TxtMob)
+        Me.Controls.Add(Me.TxtIdisamt)
+        Me.Controls.Add(Me.PanelMain)
         Me.Controls.Add(Me.GrpCancel)
         Me.Controls.Add(Me.FraStock)
         Me.Controls.Add(Me.GrpCopy)
@@ -2139,10 +2293,7 @@ Partial Class BillEdit
         Me.Controls.Add(Me.PanelAddLess)
         Me.Controls.Add(Me.GrpCusrate)
         Me.Controls.Add(Me.Label25)
-        Me.Controls.Add(Me.CmbBtyp)
         Me.Controls.Add(Me.FraSub)
-        Me.Controls.Add(Me.TxtMob)
-        Me.Controls.Add(Me.TxtIdisamt)
         Me.Name = "BillEdit"
         Me.Text = "BillEdit"
         CType(Me.DgvOffer, System.ComponentModel.ISupportInitialize).EndInit()

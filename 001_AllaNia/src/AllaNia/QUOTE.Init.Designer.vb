@@ -1,6 +1,8 @@
 Namespace allaNia
 Partial Class QUOTE
     Inherits System.Windows.Forms.Form
+    Friend WithEvents LblDisamtCap As System.Windows.Forms.Label
+    Friend WithEvents LblCusCap As System.Windows.Forms.Label
 
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.  
@@ -96,8 +98,10 @@ Partial Class QUOTE
         Me.TxtShip1 = New System.Windows.Forms.TextBox()
         Me.TxtRc = New System.Windows.Forms.TextBox()
         Me.Label13 = New System.Windows.Forms.Label()
+        Me.LblCusCap = New System.Windows.Forms.Label()
         Me.Label9 = New System.Windows.Forms.Label()
         Me.Label8 = New System.Windows.Forms.Label()
+        Me.LblDisamtCap = New System.Windows.Forms.Label()
         Me.Label7 = New System.Windows.Forms.Label()
         Me.Label5 = New System.Windows.Forms.Label()
         Me.LblBranchCap = New System.Windows.Forms.Label()
@@ -1094,6 +1098,7 @@ Partial Class QUOTE
         Me.DtlPanel.Controls.Add(Me.TxtCrCode)
         Me.DtlPanel.Controls.Add(Me.LblCrcode)
         Me.DtlPanel.Controls.Add(Me.Label8)
+        Me.DtlPanel.Controls.Add(Me.LblDisamtCap)
         Me.DtlPanel.Controls.Add(Me.DtpOrdt)
         Me.DtlPanel.Controls.Add(Me.Label2)
         Me.DtlPanel.Controls.Add(Me.TxtRemark)
@@ -1101,6 +1106,7 @@ Partial Class QUOTE
         Me.DtlPanel.Controls.Add(Me.CmbCopyFormat)
         Me.DtlPanel.Controls.Add(Me.TxtRc)
         Me.DtlPanel.Controls.Add(Me.Label13)
+        Me.DtlPanel.Controls.Add(Me.LblCusCap)
         Me.DtlPanel.Controls.Add(Me.Label11)
         Me.DtlPanel.Controls.Add(Me.LblBranchCap)
         Me.DtlPanel.Controls.Add(Me.LblBranch)
@@ -1118,7 +1124,7 @@ Partial Class QUOTE
         Me.CmbRtyp.ForeColor = System.Drawing.Color.MidnightBlue
         Me.CmbRtyp.FormattingEnabled = True
         Me.CmbRtyp.Items.AddRange(New Object() {"Retail", "Wholesale", "Contract"})
-        Me.CmbRtyp.Location = New System.Drawing.Point(226, 17)
+        Me.CmbRtyp.Location = New System.Drawing.Point(226, 28)
         Me.CmbRtyp.Name = "CmbRtyp"
         Me.CmbRtyp.Size = New System.Drawing.Size(162, 27)
         Me.CmbRtyp.TabIndex = 2
@@ -1129,8 +1135,9 @@ Partial Class QUOTE
         Me.DtpOrdt.CalendarForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
         Me.DtpOrdt.DropDownAlign = System.Windows.Forms.LeftRightAlignment.Right
         Me.DtpOrdt.Font = New System.Drawing.Font("Segoe UI Semibold", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.DtpOrdt.CustomFormat = "dd/MM/yyyy"
         Me.DtpOrdt.Format = System.Windows.Forms.DateTimePickerFormat.Custom
-        Me.DtpOrdt.Location = New System.Drawing.Point(855, 38)
+        Me.DtpOrdt.Location = New System.Drawing.Point(885, 37)
         Me.DtpOrdt.Name = "DtpOrdt"
         Me.DtpOrdt.RightToLeft = System.Windows.Forms.RightToLeft.No
         Me.DtpOrdt.Size = New System.Drawing.Size(121, 23)
@@ -1144,27 +1151,36 @@ Partial Class QUOTE
         Me.TxtShip1.Font = New System.Drawing.Font("Calibri", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.TxtShip1.ForeColor = System.Drawing.Color.RoyalBlue
         Me.TxtShip1.HideSelection = False
-        Me.TxtShip1.Location = New System.Drawing.Point(398, 53)
+        Me.TxtShip1.Location = New System.Drawing.Point(473, 80)
         Me.TxtShip1.MaxLength = 50
         Me.TxtShip1.Name = "TxtShip1"
-        Me.TxtShip1.Size = New System.Drawing.Size(455, 23)
+        Me.TxtShip1.Size = New System.Drawing.Size(300, 23)
         Me.TxtShip1.TabIndex = 4
         '
         'TxtRc
         '
         Me.TxtRc.Font = New System.Drawing.Font("Segoe UI Semibold", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.TxtRc.ForeColor = System.Drawing.Color.Black
-        Me.TxtRc.Location = New System.Drawing.Point(128, 41)
+        Me.TxtRc.Location = New System.Drawing.Point(100, 66)
         Me.TxtRc.Name = "TxtRc"
-        Me.TxtRc.Size = New System.Drawing.Size(96, 23)
+        Me.TxtRc.Size = New System.Drawing.Size(120, 23)
         Me.TxtRc.TabIndex = 4
+        '
+        'LblCusCap
+        '
+        Me.LblCusCap.AutoSize = True
+        Me.LblCusCap.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LblCusCap.ForeColor = System.Drawing.Color.Black
+        Me.LblCusCap.Location = New System.Drawing.Point(12, 40)
+        Me.LblCusCap.Name = "LblCusCap"
+        Me.LblCusCap.Text = "Customer"
         '
         'Label13
         '
         Me.Label13.AutoSize = True
         Me.Label13.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label13.ForeColor = System.Drawing.Color.Black
-        Me.Label13.Location = New System.Drawing.Point(36, 44)
+        Me.Label13.Location = New System.Drawing.Point(12, 69)
         Me.Label13.Name = "Label13"
         Me.Label13.Size = New System.Drawing.Size(76, 17)
         Me.Label13.TabIndex = 31
@@ -1184,16 +1200,25 @@ Partial Class QUOTE
         Me.Label9.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.Label9.Visible = False
         '
+        'LblDisamtCap
+        '
+        Me.LblDisamtCap.AutoSize = True
+        Me.LblDisamtCap.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LblDisamtCap.ForeColor = System.Drawing.Color.Black
+        Me.LblDisamtCap.Location = New System.Drawing.Point(1020, 40)
+        Me.LblDisamtCap.Name = "LblDisamtCap"
+        Me.LblDisamtCap.Text = "Disc Amt"
+        '
         'Label8
         '
         Me.Label8.AutoSize = True
         Me.Label8.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label8.ForeColor = System.Drawing.Color.Black
-        Me.Label8.Location = New System.Drawing.Point(776, 40)
+        Me.Label8.Location = New System.Drawing.Point(775, 69)
         Me.Label8.Name = "Label8"
         Me.Label8.Size = New System.Drawing.Size(36, 17)
         Me.Label8.TabIndex = 32
-        Me.Label8.Text = "Date"
+        Me.Label8.Text = "Order No"
         '
         'Label7
         '
@@ -1228,7 +1253,7 @@ Partial Class QUOTE
         Me.LblBranchCap.AutoSize = True
         Me.LblBranchCap.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LblBranchCap.ForeColor = System.Drawing.Color.Black
-        Me.LblBranchCap.Location = New System.Drawing.Point(36, 15)
+        Me.LblBranchCap.Location = New System.Drawing.Point(12, 11)
         Me.LblBranchCap.Name = "LblBranchCap"
         Me.LblBranchCap.Size = New System.Drawing.Size(42, 17)
         Me.LblBranchCap.TabIndex = 32
@@ -1240,7 +1265,7 @@ Partial Class QUOTE
         Me.Label2.AutoSize = True
         Me.Label2.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label2.ForeColor = System.Drawing.Color.Black
-        Me.Label2.Location = New System.Drawing.Point(36, 69)
+        Me.Label2.Location = New System.Drawing.Point(775, 40)
         Me.Label2.Name = "Label2"
         Me.Label2.Size = New System.Drawing.Size(83, 17)
         Me.Label2.TabIndex = 181
@@ -1251,10 +1276,10 @@ Partial Class QUOTE
         Me.LblBranch.BackColor = System.Drawing.Color.WhiteSmoke
         Me.LblBranch.Font = New System.Drawing.Font("Segoe UI Semibold", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LblBranch.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
-        Me.LblBranch.Location = New System.Drawing.Point(227, 12)
+        Me.LblBranch.Location = New System.Drawing.Point(226, 8)
         Me.LblBranch.Name = "LblBranch"
         Me.LblBranch.ReadOnly = True
-        Me.LblBranch.Size = New System.Drawing.Size(261, 23)
+        Me.LblBranch.Size = New System.Drawing.Size(224, 23)
         Me.LblBranch.TabIndex = 1
         Me.LblBranch.TabStop = False
         '
@@ -1265,27 +1290,27 @@ Partial Class QUOTE
         Me.TxtShip3.Font = New System.Drawing.Font("Calibri", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.TxtShip3.ForeColor = System.Drawing.Color.RoyalBlue
         Me.TxtShip3.HideSelection = False
-        Me.TxtShip3.Location = New System.Drawing.Point(398, 101)
+        Me.TxtShip3.Location = New System.Drawing.Point(473, 138)
         Me.TxtShip3.MaxLength = 50
         Me.TxtShip3.Name = "TxtShip3"
-        Me.TxtShip3.Size = New System.Drawing.Size(455, 23)
+        Me.TxtShip3.Size = New System.Drawing.Size(300, 23)
         Me.TxtShip3.TabIndex = 6
         '
         'txtorderno
         '
-        Me.txtorderno.Location = New System.Drawing.Point(8, 8)
+        Me.txtorderno.Location = New System.Drawing.Point(893, 138)
         Me.txtorderno.Name = "txtorderno"
-        Me.txtorderno.Size = New System.Drawing.Size(120, 22)
+        Me.txtorderno.Size = New System.Drawing.Size(121, 22)
         '
         'LblRc
         '
         Me.LblRc.BackColor = System.Drawing.Color.WhiteSmoke
         Me.LblRc.Font = New System.Drawing.Font("Segoe UI Semibold", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LblRc.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
-        Me.LblRc.Location = New System.Drawing.Point(227, 41)
+        Me.LblRc.Location = New System.Drawing.Point(226, 66)
         Me.LblRc.Name = "LblRc"
         Me.LblRc.ReadOnly = True
-        Me.LblRc.Size = New System.Drawing.Size(261, 23)
+        Me.LblRc.Size = New System.Drawing.Size(224, 23)
         Me.LblRc.TabIndex = 5
         Me.LblRc.TabStop = False
         '
@@ -1294,10 +1319,10 @@ Partial Class QUOTE
         Me.LblCrcode.BackColor = System.Drawing.Color.WhiteSmoke
         Me.LblCrcode.Font = New System.Drawing.Font("Segoe UI Semibold", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.LblCrcode.ForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
-        Me.LblCrcode.Location = New System.Drawing.Point(227, 41)
+        Me.LblCrcode.Location = New System.Drawing.Point(226, 37)
         Me.LblCrcode.Name = "LblCrcode"
         Me.LblCrcode.ReadOnly = True
-        Me.LblCrcode.Size = New System.Drawing.Size(256, 23)
+        Me.LblCrcode.Size = New System.Drawing.Size(224, 23)
         Me.LblCrcode.TabIndex = 3
         Me.LblCrcode.TabStop = False
         '
@@ -1305,10 +1330,10 @@ Partial Class QUOTE
         '
         Me.txtBranch.Font = New System.Drawing.Font("Segoe UI Semibold", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.txtBranch.ForeColor = System.Drawing.Color.Black
-        Me.txtBranch.Location = New System.Drawing.Point(128, 12)
+        Me.txtBranch.Location = New System.Drawing.Point(100, 8)
         Me.txtBranch.MaxLength = 3
         Me.txtBranch.Name = "txtBranch"
-        Me.txtBranch.Size = New System.Drawing.Size(96, 23)
+        Me.txtBranch.Size = New System.Drawing.Size(120, 23)
         Me.txtBranch.TabIndex = 0
         Me.txtBranch.Visible = False
         '
@@ -1316,9 +1341,9 @@ Partial Class QUOTE
         '
         Me.TxtCrCode.Font = New System.Drawing.Font("Segoe UI Semibold", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.TxtCrCode.ForeColor = System.Drawing.Color.Black
-        Me.TxtCrCode.Location = New System.Drawing.Point(92, 42)
+        Me.TxtCrCode.Location = New System.Drawing.Point(100, 37)
         Me.TxtCrCode.Name = "TxtCrCode"
-        Me.TxtCrCode.Size = New System.Drawing.Size(124, 23)
+        Me.TxtCrCode.Size = New System.Drawing.Size(120, 23)
         Me.TxtCrCode.TabIndex = 2
         '
         'PanelMain
@@ -1421,6 +1446,7 @@ Partial Class QUOTE
         Me.LblBillno.Location = New System.Drawing.Point(138, 8)
         Me.LblBillno.Name = "LblBillno"
         Me.LblBillno.Size = New System.Drawing.Size(120, 22)
+        Me.LblBillno.Visible = False
         '
         'Label10
         '
@@ -1434,13 +1460,14 @@ Partial Class QUOTE
         Me.Label10.TabIndex = 145
         Me.Label10.Text = "Type"
         Me.Label10.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.Label10.Visible = False
         Me.Controls.Add(Me.Label10)
         '
         'CmbCopyFormat
         '
         Me.CmbCopyFormat.Font = New System.Drawing.Font("Segoe UI Semibold", 9.0!, System.Drawing.FontStyle.Bold)
         Me.CmbCopyFormat.FormattingEnabled = True
-        Me.CmbCopyFormat.Location = New System.Drawing.Point(590, 14)
+        Me.CmbCopyFormat.Location = New System.Drawing.Point(885, 8)
         Me.CmbCopyFormat.Name = "CmbCopyFormat"
         Me.CmbCopyFormat.Size = New System.Drawing.Size(121, 23)
         Me.CmbCopyFormat.TabIndex = 16
@@ -1453,10 +1480,10 @@ Partial Class QUOTE
         Me.TxtShip2.Font = New System.Drawing.Font("Calibri", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.TxtShip2.ForeColor = System.Drawing.Color.RoyalBlue
         Me.TxtShip2.HideSelection = False
-        Me.TxtShip2.Location = New System.Drawing.Point(398, 79)
+        Me.TxtShip2.Location = New System.Drawing.Point(473, 109)
         Me.TxtShip2.MaxLength = 50
         Me.TxtShip2.Name = "TxtShip2"
-        Me.TxtShip2.Size = New System.Drawing.Size(455, 23)
+        Me.TxtShip2.Size = New System.Drawing.Size(300, 23)
         Me.TxtShip2.TabIndex = 5
         '
         'Label11
@@ -1464,7 +1491,7 @@ Partial Class QUOTE
         Me.Label11.AutoSize = True
         Me.Label11.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label11.ForeColor = System.Drawing.Color.Black
-        Me.Label11.Location = New System.Drawing.Point(509, 14)
+        Me.Label11.Location = New System.Drawing.Point(775, 11)
         Me.Label11.Name = "Label11"
         Me.Label11.Size = New System.Drawing.Size(52, 17)
         Me.Label11.TabIndex = 32
@@ -1608,7 +1635,7 @@ Partial Class QUOTE
         '
         'TxtDisper
         '
-        Me.TxtDisper.Location = New System.Drawing.Point(268, 8)
+        Me.TxtDisper.Location = New System.Drawing.Point(1103, 80)
         Me.TxtDisper.Name = "TxtDisper"
         Me.TxtDisper.Size = New System.Drawing.Size(120, 22)
         '
@@ -1617,11 +1644,11 @@ Partial Class QUOTE
         Me.Label3.AutoSize = True
         Me.Label3.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label3.ForeColor = System.Drawing.Color.Black
-        Me.Label3.Location = New System.Drawing.Point(528, 47)
+        Me.Label3.Location = New System.Drawing.Point(1020, 11)
         Me.Label3.Name = "Label3"
         Me.Label3.Size = New System.Drawing.Size(30, 17)
         Me.Label3.TabIndex = 179
-        Me.Label3.Text = "Qty"
+        Me.Label3.Text = "Disc %"
         Me.Label3.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
         'DgvOffer
@@ -1932,7 +1959,7 @@ Partial Class QUOTE
         '
         'TxtIdisamt
         '
-        Me.TxtIdisamt.Location = New System.Drawing.Point(658, 8)
+        Me.TxtIdisamt.Location = New System.Drawing.Point(1103, 109)
         Me.TxtIdisamt.Name = "TxtIdisamt"
         Me.TxtIdisamt.Size = New System.Drawing.Size(120, 22)
         '
@@ -1953,10 +1980,10 @@ Partial Class QUOTE
         '
         Me.TxtRemark.Font = New System.Drawing.Font("Segoe UI Semibold", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.TxtRemark.ForeColor = System.Drawing.Color.Black
-        Me.TxtRemark.Location = New System.Drawing.Point(128, 94)
+        Me.TxtRemark.Location = New System.Drawing.Point(100, 95)
         Me.TxtRemark.MaxLength = 100
         Me.TxtRemark.Name = "TxtRemark"
-        Me.TxtRemark.Size = New System.Drawing.Size(711, 23)
+        Me.TxtRemark.Size = New System.Drawing.Size(350, 23)
         Me.TxtRemark.TabIndex = 24
         '
         'Label34
@@ -1964,7 +1991,7 @@ Partial Class QUOTE
         Me.Label34.AutoSize = True
         Me.Label34.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label34.ForeColor = System.Drawing.Color.Black
-        Me.Label34.Location = New System.Drawing.Point(36, 99)
+        Me.Label34.Location = New System.Drawing.Point(12, 98)
         Me.Label34.Name = "Label34"
         Me.Label34.Size = New System.Drawing.Size(54, 17)
         Me.Label34.TabIndex = 179
@@ -1978,7 +2005,7 @@ Partial Class QUOTE
         Me.BtnNotes.Font = New System.Drawing.Font("Segoe UI Semibold", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.BtnNotes.ForeColor = System.Drawing.Color.White
         Me.BtnNotes.ImageAlign = System.Drawing.ContentAlignment.BottomRight
-        Me.BtnNotes.Location = New System.Drawing.Point(554, 516)
+        Me.BtnNotes.Location = New System.Drawing.Point(658, 565)
         Me.BtnNotes.Name = "BtnNotes"
         Me.BtnNotes.Size = New System.Drawing.Size(87, 39)
         Me.BtnNotes.TabIndex = 177
@@ -2041,7 +2068,7 @@ Partial Class QUOTE
         Me.PnlCurrency.Controls.Add(Me.TxtCurcod)
         Me.PnlCurrency.Controls.Add(Me.Label47)
         Me.PnlCurrency.Controls.Add(Me.LblCurrency)
-        Me.PnlCurrency.Location = New System.Drawing.Point(373, 91)
+        Me.PnlCurrency.Location = New System.Drawing.Point(615, 24)
         Me.PnlCurrency.Name = "PnlCurrency"
         Me.PnlCurrency.Size = New System.Drawing.Size(502, 38)
         Me.PnlCurrency.TabIndex = 9
@@ -2049,7 +2076,7 @@ Partial Class QUOTE
         '
         'ChkTax
         '
-        Me.ChkTax.Location = New System.Drawing.Point(398, 38)
+        Me.ChkTax.Location = New System.Drawing.Point(505, 34)
         Me.ChkTax.Name = "ChkTax"
         Me.ChkTax.Size = New System.Drawing.Size(100, 20)
         Me.ChkTax.Text = "Tax"
@@ -2108,7 +2135,7 @@ Partial Class QUOTE
         '
         'ChkExport
         '
-        Me.ChkExport.Location = New System.Drawing.Point(268, 38)
+        Me.ChkExport.Location = New System.Drawing.Point(400, 34)
         Me.ChkExport.Name = "ChkExport"
         Me.ChkExport.Size = New System.Drawing.Size(100, 20)
         Me.ChkExport.Text = "Export"
@@ -2145,15 +2172,15 @@ Partial Class QUOTE
         Me.Controls.Add(Me.Label9)
         Me.Controls.Add(Me.TxtShip3)
         Me.Controls.Add(Me.txtorderno)
+        Me.Controls.Add(Me.TxtShip2)
+        Me.Controls.Add(Me.TxtDisper)
+        Me.Controls.Add(Me.TxtIdisamt)
+        Me.Controls.Add(Me.BtnNotes)
         Me.Controls.Add(Me.PanelMain)
         Me.Controls.Add(Me.PnlHeader)
         Me.Controls.Add(Me.LblBillno)
-        Me.Controls.Add(Me.TxtShip2)
-        Me.Controls.Add(Me.TxtDisper)
         Me.Controls.Add(Me.GrpCancel)
         Me.Controls.Add(Me.FraStock)
-        Me.Controls.Add(Me.TxtIdisamt)
-        Me.Controls.Add(Me.BtnNotes)
         Me.Controls.Add(Me.PanelNotes)
         Me.Controls.Add(Me.PnlCurrency)
         Me.Controls.Add(Me.ChkTax)
