@@ -1,6 +1,8 @@
 Namespace allaNia
 Partial Class Billing
     Inherits System.Windows.Forms.Form
+    Friend WithEvents LblDisamtCap As System.Windows.Forms.Label
+    Friend WithEvents LblCusCap As System.Windows.Forms.Label
 
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.  
@@ -15,8 +17,10 @@ Partial Class Billing
         Me.TxtShip1 = New System.Windows.Forms.TextBox()
         Me.TxtRc = New System.Windows.Forms.TextBox()
         Me.Label13 = New System.Windows.Forms.Label()
+        Me.LblCusCap = New System.Windows.Forms.Label()
         Me.Label9 = New System.Windows.Forms.Label()
         Me.Label8 = New System.Windows.Forms.Label()
+        Me.LblDisamtCap = New System.Windows.Forms.Label()
         Me.Label7 = New System.Windows.Forms.Label()
         Me.Label5 = New System.Windows.Forms.Label()
         Me.LblBranchCap = New System.Windows.Forms.Label()
@@ -298,6 +302,7 @@ Partial Class Billing
         Me.DtlPanel.Controls.Add(Me.TxtCrCode)
         Me.DtlPanel.Controls.Add(Me.LblCrcode)
         Me.DtlPanel.Controls.Add(Me.Label8)
+        Me.DtlPanel.Controls.Add(Me.LblDisamtCap)
         Me.DtlPanel.Controls.Add(Me.DtpOrdt)
         Me.DtlPanel.Controls.Add(Me.Label2)
         Me.DtlPanel.Controls.Add(Me.TxtRemark)
@@ -305,6 +310,7 @@ Partial Class Billing
         Me.DtlPanel.Controls.Add(Me.CmbCopyFormat)
         Me.DtlPanel.Controls.Add(Me.TxtRc)
         Me.DtlPanel.Controls.Add(Me.Label13)
+        Me.DtlPanel.Controls.Add(Me.LblCusCap)
         Me.DtlPanel.Controls.Add(Me.Label11)
         Me.DtlPanel.Controls.Add(Me.LblBranchCap)
         Me.DtlPanel.Controls.Add(Me.LblBranch)
@@ -334,6 +340,7 @@ Partial Class Billing
         Me.DtpOrdt.CalendarForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
         Me.DtpOrdt.DropDownAlign = System.Windows.Forms.LeftRightAlignment.Right
         Me.DtpOrdt.Font = New System.Drawing.Font("Segoe UI Semibold", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.DtpOrdt.CustomFormat = "dd/MM/yyyy"
         Me.DtpOrdt.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.DtpOrdt.Location = New System.Drawing.Point(865, 37)
         Me.DtpOrdt.Name = "DtpOrdt"
@@ -365,6 +372,15 @@ Partial Class Billing
         Me.TxtRc.Size = New System.Drawing.Size(120, 23)
         Me.TxtRc.TabIndex = 4
         '
+        'LblCusCap
+        '
+        Me.LblCusCap.AutoSize = True
+        Me.LblCusCap.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LblCusCap.ForeColor = System.Drawing.Color.Black
+        Me.LblCusCap.Location = New System.Drawing.Point(12, 40)
+        Me.LblCusCap.Name = "LblCusCap"
+        Me.LblCusCap.Text = "Customer"
+        '
         'Label13
         '
         Me.Label13.AutoSize = True
@@ -391,16 +407,25 @@ Partial Class Billing
         Me.Label9.Visible = False
         Me.Controls.Add(Me.Label9)
         '
+        'LblDisamtCap
+        '
+        Me.LblDisamtCap.AutoSize = True
+        Me.LblDisamtCap.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LblDisamtCap.ForeColor = System.Drawing.Color.Black
+        Me.LblDisamtCap.Location = New System.Drawing.Point(995, 98)
+        Me.LblDisamtCap.Name = "LblDisamtCap"
+        Me.LblDisamtCap.Text = "Disc Amt"
+        '
         'Label8
         '
         Me.Label8.AutoSize = True
         Me.Label8.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label8.ForeColor = System.Drawing.Color.Black
-        Me.Label8.Location = New System.Drawing.Point(1130, 40)
+        Me.Label8.Location = New System.Drawing.Point(995, 40)
         Me.Label8.Name = "Label8"
         Me.Label8.Size = New System.Drawing.Size(36, 17)
         Me.Label8.TabIndex = 32
-        Me.Label8.Text = "Date"
+        Me.Label8.Text = "Order No"
         '
         'Label7
         '
@@ -481,7 +506,7 @@ Partial Class Billing
         '
         'txtorderno
         '
-        Me.txtorderno.Location = New System.Drawing.Point(1003, 92)
+        Me.txtorderno.Location = New System.Drawing.Point(1083, 92)
         Me.txtorderno.Name = "txtorderno"
         Me.txtorderno.Size = New System.Drawing.Size(120, 22)
         Me.Controls.Add(Me.txtorderno)
@@ -535,6 +560,7 @@ Partial Class Billing
         Me.LblBillno.Location = New System.Drawing.Point(1003, 63)
         Me.LblBillno.Name = "LblBillno"
         Me.LblBillno.Size = New System.Drawing.Size(120, 22)
+        Me.LblBillno.Visible = False
         Me.Controls.Add(Me.LblBillno)
         '
         'Label10
@@ -587,7 +613,7 @@ Partial Class Billing
         '
         'TxtDisper
         '
-        Me.TxtDisper.Location = New System.Drawing.Point(1003, 121)
+        Me.TxtDisper.Location = New System.Drawing.Point(1083, 121)
         Me.TxtDisper.Name = "TxtDisper"
         Me.TxtDisper.Size = New System.Drawing.Size(120, 22)
         Me.Controls.Add(Me.TxtDisper)
@@ -597,11 +623,11 @@ Partial Class Billing
         Me.Label3.AutoSize = True
         Me.Label3.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label3.ForeColor = System.Drawing.Color.Black
-        Me.Label3.Location = New System.Drawing.Point(1130, 69)
+        Me.Label3.Location = New System.Drawing.Point(995, 69)
         Me.Label3.Name = "Label3"
         Me.Label3.Size = New System.Drawing.Size(30, 17)
         Me.Label3.TabIndex = 179
-        Me.Label3.Text = "Qty"
+        Me.Label3.Text = "Disc %"
         Me.Label3.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
         'ErrMsg
@@ -778,12 +804,12 @@ Partial Class Billing
         Me.Label33.Name = "Label33"
         Me.Label33.Size = New System.Drawing.Size(51, 17)
         Me.Label33.TabIndex = 175
-        Me.Label33.Text = "Job No"
+        Me.Label33.Text = "SO No"
         Me.Label33.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
         'TxtIdisamt
         '
-        Me.TxtIdisamt.Location = New System.Drawing.Point(1003, 150)
+        Me.TxtIdisamt.Location = New System.Drawing.Point(1083, 150)
         Me.TxtIdisamt.Name = "TxtIdisamt"
         Me.TxtIdisamt.Size = New System.Drawing.Size(120, 22)
         Me.Controls.Add(Me.TxtIdisamt)

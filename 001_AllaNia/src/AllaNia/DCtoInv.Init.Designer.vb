@@ -1,6 +1,10 @@
 Namespace allaNia
 Partial Class DCtoInv
     Inherits System.Windows.Forms.Form
+    Friend WithEvents LblDisamtCap As System.Windows.Forms.Label
+    Friend WithEvents LblMobCap As System.Windows.Forms.Label
+    Friend WithEvents LblRemCap As System.Windows.Forms.Label
+    Friend WithEvents LblCusCap As System.Windows.Forms.Label
 
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.  
@@ -163,8 +167,12 @@ Partial Class DCtoInv
         Me.TxtShip1 = New System.Windows.Forms.TextBox()
         Me.TxtRc = New System.Windows.Forms.TextBox()
         Me.Label13 = New System.Windows.Forms.Label()
+        Me.LblMobCap = New System.Windows.Forms.Label()
+        Me.LblRemCap = New System.Windows.Forms.Label()
+        Me.LblCusCap = New System.Windows.Forms.Label()
         Me.Label9 = New System.Windows.Forms.Label()
         Me.Label8 = New System.Windows.Forms.Label()
+        Me.LblDisamtCap = New System.Windows.Forms.Label()
         Me.Label7 = New System.Windows.Forms.Label()
         Me.Label5 = New System.Windows.Forms.Label()
         Me.LblBranchCap = New System.Windows.Forms.Label()
@@ -540,9 +548,9 @@ Partial Class DCtoInv
         Me.FraPending.BackColor = System.Drawing.Color.White
         Me.FraPending.Controls.Add(Me.BtnPexit)
         Me.FraPending.Controls.Add(Me.DgvPend)
-        Me.FraPending.Location = New System.Drawing.Point(205, 102)
+        Me.FraPending.Location = New System.Drawing.Point(16, 102)
         Me.FraPending.Name = "FraPending"
-        Me.FraPending.Size = New System.Drawing.Size(902, 379)
+        Me.FraPending.Size = New System.Drawing.Size(1310, 432)
         Me.FraPending.TabIndex = 145
         Me.FraPending.TabStop = False
         Me.FraPending.Text = "Pending  Order"
@@ -555,7 +563,7 @@ Partial Class DCtoInv
         Me.BtnPexit.Font = New System.Drawing.Font("Calibri", 12.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.BtnPexit.ForeColor = System.Drawing.Color.White
         Me.BtnPexit.ImageAlign = System.Drawing.ContentAlignment.TopCenter
-        Me.BtnPexit.Location = New System.Drawing.Point(381, 370)
+        Me.BtnPexit.Location = New System.Drawing.Point(612, 370)
         Me.BtnPexit.Name = "BtnPexit"
         Me.BtnPexit.Size = New System.Drawing.Size(85, 56)
         Me.BtnPexit.TabIndex = 109
@@ -601,7 +609,7 @@ Partial Class DCtoInv
         Me.DgvPend.RowHeadersDefaultCellStyle = DataGridViewCellStyle108
         Me.DgvPend.RowHeadersVisible = False
         Me.DgvPend.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.CellSelect
-        Me.DgvPend.Size = New System.Drawing.Size(879, 336)
+        Me.DgvPend.Size = New System.Drawing.Size(560, 336)
         Me.DgvPend.TabIndex = 0
         '
         'LblError
@@ -1493,6 +1501,7 @@ Partial Class DCtoInv
         Me.TextBox1.Location = New System.Drawing.Point(473, 121)
         Me.TextBox1.Name = "TextBox1"
         Me.TextBox1.Size = New System.Drawing.Size(120, 22)
+        Me.TextBox1.Visible = False
         Me.Controls.Add(Me.TextBox1)
         '
         'Label25
@@ -1684,7 +1693,7 @@ Partial Class DCtoInv
         DataGridViewCellStyle129.SelectionForeColor = System.Drawing.SystemColors.HighlightText
         DataGridViewCellStyle129.WrapMode = System.Windows.Forms.DataGridViewTriState.[False]
         Me.DgvDcDet.DefaultCellStyle = DataGridViewCellStyle129
-        Me.DgvDcDet.Location = New System.Drawing.Point(363, 29)
+        Me.DgvDcDet.Location = New System.Drawing.Point(575, 28)
         Me.DgvDcDet.Name = "DgvDcDet"
         Me.DgvDcDet.ReadOnly = True
         DataGridViewCellStyle130.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
@@ -1697,7 +1706,7 @@ Partial Class DCtoInv
         Me.DgvDcDet.RowHeadersDefaultCellStyle = DataGridViewCellStyle130
         Me.DgvDcDet.RowHeadersVisible = False
         Me.DgvDcDet.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.CellSelect
-        Me.DgvDcDet.Size = New System.Drawing.Size(854, 336)
+        Me.DgvDcDet.Size = New System.Drawing.Size(728, 336)
         Me.DgvDcDet.TabIndex = 110
         '
         'Label1
@@ -1710,6 +1719,7 @@ Partial Class DCtoInv
         Me.Label1.Size = New System.Drawing.Size(22, 17)
         Me.Label1.TabIndex = 106
         Me.Label1.Text = "To"
+        Me.Label1.Visible = False
         '
         'TxtRemark
         '
@@ -1723,7 +1733,7 @@ Partial Class DCtoInv
         '
         'TxtIdisamt
         '
-        Me.TxtIdisamt.Location = New System.Drawing.Point(1003, 150)
+        Me.TxtIdisamt.Location = New System.Drawing.Point(1083, 121)
         Me.TxtIdisamt.Name = "TxtIdisamt"
         Me.TxtIdisamt.Size = New System.Drawing.Size(120, 22)
         '
@@ -1825,6 +1835,7 @@ Partial Class DCtoInv
         Me.ChkExport.Name = "ChkExport"
         Me.ChkExport.Size = New System.Drawing.Size(100, 20)
         Me.ChkExport.Text = "Export"
+        Me.ChkExport.BackColor = System.Drawing.Color.White
         '
         'PnlCurrency
         '
@@ -1845,6 +1856,7 @@ Partial Class DCtoInv
         Me.ChkTax.Name = "ChkTax"
         Me.ChkTax.Size = New System.Drawing.Size(100, 20)
         Me.ChkTax.Text = "Tax"
+        Me.ChkTax.BackColor = System.Drawing.Color.White
         '
         'TxtCurrate
         '
@@ -1918,12 +1930,16 @@ Partial Class DCtoInv
         Me.DtlPanel.Controls.Add(Me.TxtCrCode)
         Me.DtlPanel.Controls.Add(Me.LblCrcode)
         Me.DtlPanel.Controls.Add(Me.Label8)
+        Me.DtlPanel.Controls.Add(Me.LblDisamtCap)
         Me.DtlPanel.Controls.Add(Me.DtpOrdt)
         Me.DtlPanel.Controls.Add(Me.Label2)
         Me.DtlPanel.Controls.Add(Me.TxtRemark)
         Me.DtlPanel.Controls.Add(Me.CmbCopyFormat)
         Me.DtlPanel.Controls.Add(Me.TxtRc)
         Me.DtlPanel.Controls.Add(Me.Label13)
+        Me.DtlPanel.Controls.Add(Me.LblMobCap)
+        Me.DtlPanel.Controls.Add(Me.LblRemCap)
+        Me.DtlPanel.Controls.Add(Me.LblCusCap)
         Me.DtlPanel.Controls.Add(Me.Label11)
         Me.DtlPanel.Controls.Add(Me.LblBranchCap)
         Me.DtlPanel.Controls.Add(Me.LblBranch)
@@ -1952,6 +1968,7 @@ Partial Class DCtoInv
         Me.DtpOrdt.CalendarForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
         Me.DtpOrdt.DropDownAlign = System.Windows.Forms.LeftRightAlignment.Right
         Me.DtpOrdt.Font = New System.Drawing.Font("Segoe UI Semibold", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.DtpOrdt.CustomFormat = "dd/MM/yyyy"
         Me.DtpOrdt.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.DtpOrdt.Location = New System.Drawing.Point(865, 37)
         Me.DtpOrdt.Name = "DtpOrdt"
@@ -1967,10 +1984,10 @@ Partial Class DCtoInv
         Me.TxtShip1.Font = New System.Drawing.Font("Calibri", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.TxtShip1.ForeColor = System.Drawing.Color.RoyalBlue
         Me.TxtShip1.HideSelection = False
-        Me.TxtShip1.Location = New System.Drawing.Point(360, 27)
+        Me.TxtShip1.Location = New System.Drawing.Point(473, 92)
         Me.TxtShip1.MaxLength = 50
         Me.TxtShip1.Name = "TxtShip1"
-        Me.TxtShip1.Size = New System.Drawing.Size(250, 23)
+        Me.TxtShip1.Size = New System.Drawing.Size(300, 23)
         Me.TxtShip1.TabIndex = 4
         '
         'TxtRc
@@ -1981,6 +1998,33 @@ Partial Class DCtoInv
         Me.TxtRc.Name = "TxtRc"
         Me.TxtRc.Size = New System.Drawing.Size(120, 23)
         Me.TxtRc.TabIndex = 4
+        '
+        'LblCusCap
+        '
+        Me.LblCusCap.AutoSize = True
+        Me.LblCusCap.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LblCusCap.ForeColor = System.Drawing.Color.Black
+        Me.LblCusCap.Location = New System.Drawing.Point(12, 40)
+        Me.LblCusCap.Name = "LblCusCap"
+        Me.LblCusCap.Text = "Customer"
+        '
+        'LblRemCap
+        '
+        Me.LblRemCap.AutoSize = True
+        Me.LblRemCap.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LblRemCap.ForeColor = System.Drawing.Color.Black
+        Me.LblRemCap.Location = New System.Drawing.Point(12, 98)
+        Me.LblRemCap.Name = "LblRemCap"
+        Me.LblRemCap.Text = "Remark"
+        '
+        'LblMobCap
+        '
+        Me.LblMobCap.AutoSize = True
+        Me.LblMobCap.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LblMobCap.ForeColor = System.Drawing.Color.Black
+        Me.LblMobCap.Location = New System.Drawing.Point(12, 127)
+        Me.LblMobCap.Name = "LblMobCap"
+        Me.LblMobCap.Text = "Mobile"
         '
         'Label13
         '
@@ -2007,16 +2051,25 @@ Partial Class DCtoInv
         Me.Label9.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.Label9.Visible = False
         '
+        'LblDisamtCap
+        '
+        Me.LblDisamtCap.AutoSize = True
+        Me.LblDisamtCap.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LblDisamtCap.ForeColor = System.Drawing.Color.Black
+        Me.LblDisamtCap.Location = New System.Drawing.Point(995, 69)
+        Me.LblDisamtCap.Name = "LblDisamtCap"
+        Me.LblDisamtCap.Text = "Disc Amt"
+        '
         'Label8
         '
         Me.Label8.AutoSize = True
         Me.Label8.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label8.ForeColor = System.Drawing.Color.Black
-        Me.Label8.Location = New System.Drawing.Point(1130, 40)
+        Me.Label8.Location = New System.Drawing.Point(995, 11)
         Me.Label8.Name = "Label8"
         Me.Label8.Size = New System.Drawing.Size(36, 17)
         Me.Label8.TabIndex = 32
-        Me.Label8.Text = "Date"
+        Me.Label8.Text = "LPO No"
         '
         'Label7
         '
@@ -2067,7 +2120,7 @@ Partial Class DCtoInv
         Me.Label2.Name = "Label2"
         Me.Label2.Size = New System.Drawing.Size(83, 17)
         Me.Label2.TabIndex = 181
-        Me.Label2.Text = "Order Date"
+        Me.Label2.Text = "LPO Date"
         '
         'LblBranch
         '
@@ -2088,15 +2141,15 @@ Partial Class DCtoInv
         Me.TxtShip3.Font = New System.Drawing.Font("Calibri", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.TxtShip3.ForeColor = System.Drawing.Color.RoyalBlue
         Me.TxtShip3.HideSelection = False
-        Me.TxtShip3.Location = New System.Drawing.Point(870, 27)
+        Me.TxtShip3.Location = New System.Drawing.Point(473, 150)
         Me.TxtShip3.MaxLength = 50
         Me.TxtShip3.Name = "TxtShip3"
-        Me.TxtShip3.Size = New System.Drawing.Size(250, 23)
+        Me.TxtShip3.Size = New System.Drawing.Size(300, 23)
         Me.TxtShip3.TabIndex = 6
         '
         'txtorderno
         '
-        Me.txtorderno.Location = New System.Drawing.Point(1003, 92)
+        Me.txtorderno.Location = New System.Drawing.Point(1083, 63)
         Me.txtorderno.Name = "txtorderno"
         Me.txtorderno.Size = New System.Drawing.Size(120, 22)
         '
@@ -2245,6 +2298,7 @@ Partial Class DCtoInv
         Me.LblBillno.Location = New System.Drawing.Point(1125, 27)
         Me.LblBillno.Name = "LblBillno"
         Me.LblBillno.Size = New System.Drawing.Size(100, 22)
+        Me.LblBillno.Visible = False
         '
         'Label10
         '
@@ -2276,10 +2330,10 @@ Partial Class DCtoInv
         Me.TxtShip2.Font = New System.Drawing.Font("Calibri", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.TxtShip2.ForeColor = System.Drawing.Color.RoyalBlue
         Me.TxtShip2.HideSelection = False
-        Me.TxtShip2.Location = New System.Drawing.Point(615, 27)
+        Me.TxtShip2.Location = New System.Drawing.Point(473, 121)
         Me.TxtShip2.MaxLength = 50
         Me.TxtShip2.Name = "TxtShip2"
-        Me.TxtShip2.Size = New System.Drawing.Size(250, 23)
+        Me.TxtShip2.Size = New System.Drawing.Size(300, 23)
         Me.TxtShip2.TabIndex = 5
         '
         'Label11
@@ -2372,6 +2426,7 @@ Partial Class DCtoInv
         Me.Label15.Size = New System.Drawing.Size(72, 17)
         Me.Label15.TabIndex = 104
         Me.Label15.Text = "Date From"
+        Me.Label15.Visible = False
         '
         'Label14
         '
@@ -2422,20 +2477,20 @@ Partial Class DCtoInv
         '
         'TxtDisper
         '
-        Me.TxtDisper.Location = New System.Drawing.Point(1230, 27)
+        Me.TxtDisper.Location = New System.Drawing.Point(1083, 92)
         Me.TxtDisper.Name = "TxtDisper"
-        Me.TxtDisper.Size = New System.Drawing.Size(100, 22)
+        Me.TxtDisper.Size = New System.Drawing.Size(120, 22)
         '
         'Label3
         '
         Me.Label3.AutoSize = True
         Me.Label3.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label3.ForeColor = System.Drawing.Color.Black
-        Me.Label3.Location = New System.Drawing.Point(1130, 69)
+        Me.Label3.Location = New System.Drawing.Point(995, 40)
         Me.Label3.Name = "Label3"
         Me.Label3.Size = New System.Drawing.Size(30, 17)
         Me.Label3.TabIndex = 179
-        Me.Label3.Text = "Qty"
+        Me.Label3.Text = "Disc %"
         Me.Label3.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
         'DgvOffer
@@ -2777,11 +2832,11 @@ Partial Class DCtoInv
         Me.Controls.Add(Me.Label9)
         Me.Controls.Add(Me.TxtShip3)
         Me.Controls.Add(Me.txtorderno)
+        Me.Controls.Add(Me.TxtShip2)
+        Me.Controls.Add(Me.TxtDisper)
         Me.Controls.Add(Me.PanelMain)
         Me.Controls.Add(Me.PnlHeader)
         Me.Controls.Add(Me.LblBillno)
-        Me.Controls.Add(Me.TxtShip2)
-        Me.Controls.Add(Me.TxtDisper)
         Me.Controls.Add(Me.GrpCancel)
         Me.Controls.Add(Me.FraStock)
         Me.Name = "DCtoInv"

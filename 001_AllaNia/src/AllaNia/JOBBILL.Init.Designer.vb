@@ -1,6 +1,9 @@
 Namespace allaNia
 Partial Class JOBBILL
     Inherits System.Windows.Forms.Form
+    Friend WithEvents LblMobCap As System.Windows.Forms.Label
+    Friend WithEvents LblRemCap As System.Windows.Forms.Label
+    Friend WithEvents LblCusCap As System.Windows.Forms.Label
 
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.  
@@ -104,6 +107,9 @@ Partial Class JOBBILL
         Me.TxtShip1 = New System.Windows.Forms.TextBox()
         Me.TxtRc = New System.Windows.Forms.TextBox()
         Me.Label13 = New System.Windows.Forms.Label()
+        Me.LblMobCap = New System.Windows.Forms.Label()
+        Me.LblRemCap = New System.Windows.Forms.Label()
+        Me.LblCusCap = New System.Windows.Forms.Label()
         Me.Label9 = New System.Windows.Forms.Label()
         Me.Label8 = New System.Windows.Forms.Label()
         Me.Label7 = New System.Windows.Forms.Label()
@@ -1098,6 +1104,9 @@ Partial Class JOBBILL
         Me.DtlPanel.Controls.Add(Me.CmbCopyFormat)
         Me.DtlPanel.Controls.Add(Me.TxtRc)
         Me.DtlPanel.Controls.Add(Me.Label13)
+        Me.DtlPanel.Controls.Add(Me.LblMobCap)
+        Me.DtlPanel.Controls.Add(Me.LblRemCap)
+        Me.DtlPanel.Controls.Add(Me.LblCusCap)
         Me.DtlPanel.Controls.Add(Me.Label11)
         Me.DtlPanel.Controls.Add(Me.LblBranchCap)
         Me.DtlPanel.Controls.Add(Me.LblBranch)
@@ -1126,6 +1135,7 @@ Partial Class JOBBILL
         Me.DtpOrdt.CalendarForeColor = System.Drawing.Color.FromArgb(CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(64, Byte), Integer))
         Me.DtpOrdt.DropDownAlign = System.Windows.Forms.LeftRightAlignment.Right
         Me.DtpOrdt.Font = New System.Drawing.Font("Segoe UI Semibold", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.DtpOrdt.CustomFormat = "dd/MM/yyyy"
         Me.DtpOrdt.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.DtpOrdt.Location = New System.Drawing.Point(800, 37)
         Me.DtpOrdt.Name = "DtpOrdt"
@@ -1141,7 +1151,7 @@ Partial Class JOBBILL
         Me.TxtShip1.Font = New System.Drawing.Font("Calibri", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.TxtShip1.ForeColor = System.Drawing.Color.RoyalBlue
         Me.TxtShip1.HideSelection = False
-        Me.TxtShip1.Location = New System.Drawing.Point(360, 27)
+        Me.TxtShip1.Location = New System.Drawing.Point(473, 92)
         Me.TxtShip1.MaxLength = 50
         Me.TxtShip1.Name = "TxtShip1"
         Me.TxtShip1.Size = New System.Drawing.Size(230, 23)
@@ -1155,6 +1165,33 @@ Partial Class JOBBILL
         Me.TxtRc.Name = "TxtRc"
         Me.TxtRc.Size = New System.Drawing.Size(120, 23)
         Me.TxtRc.TabIndex = 4
+        '
+        'LblCusCap
+        '
+        Me.LblCusCap.AutoSize = True
+        Me.LblCusCap.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LblCusCap.ForeColor = System.Drawing.Color.Black
+        Me.LblCusCap.Location = New System.Drawing.Point(12, 40)
+        Me.LblCusCap.Name = "LblCusCap"
+        Me.LblCusCap.Text = "Customer"
+        '
+        'LblRemCap
+        '
+        Me.LblRemCap.AutoSize = True
+        Me.LblRemCap.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LblRemCap.ForeColor = System.Drawing.Color.Black
+        Me.LblRemCap.Location = New System.Drawing.Point(12, 98)
+        Me.LblRemCap.Name = "LblRemCap"
+        Me.LblRemCap.Text = "Remark"
+        '
+        'LblMobCap
+        '
+        Me.LblMobCap.AutoSize = True
+        Me.LblMobCap.Font = New System.Drawing.Font("Segoe UI Semibold", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LblMobCap.ForeColor = System.Drawing.Color.Black
+        Me.LblMobCap.Location = New System.Drawing.Point(12, 127)
+        Me.LblMobCap.Name = "LblMobCap"
+        Me.LblMobCap.Text = "Mobile"
         '
         'Label13
         '
@@ -1190,7 +1227,7 @@ Partial Class JOBBILL
         Me.Label8.Name = "Label8"
         Me.Label8.Size = New System.Drawing.Size(36, 17)
         Me.Label8.TabIndex = 32
-        Me.Label8.Text = "Date"
+        Me.Label8.Text = "Disc %"
         '
         'Label7
         '
@@ -1241,7 +1278,7 @@ Partial Class JOBBILL
         Me.Label2.Name = "Label2"
         Me.Label2.Size = New System.Drawing.Size(83, 17)
         Me.Label2.TabIndex = 181
-        Me.Label2.Text = "Order Date"
+        Me.Label2.Text = "LPO Date"
         '
         'LblBranch
         '
@@ -1262,7 +1299,7 @@ Partial Class JOBBILL
         Me.TxtShip3.Font = New System.Drawing.Font("Calibri", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.TxtShip3.ForeColor = System.Drawing.Color.RoyalBlue
         Me.TxtShip3.HideSelection = False
-        Me.TxtShip3.Location = New System.Drawing.Point(830, 27)
+        Me.TxtShip3.Location = New System.Drawing.Point(473, 150)
         Me.TxtShip3.MaxLength = 50
         Me.TxtShip3.Name = "TxtShip3"
         Me.TxtShip3.Size = New System.Drawing.Size(230, 23)
@@ -1336,6 +1373,7 @@ Partial Class JOBBILL
         Me.PanelMain.Controls.Add(Me.KtFlex1)
         Me.PanelMain.Controls.Add(Me.DgvOffer)
         Me.PanelMain.Controls.Add(Me.ChkPrint)
+        Me.PanelMain.Controls.Add(Me.ChkIss)
         Me.PanelMain.Controls.Add(Me.LblTaxCaption)
         Me.PanelMain.Controls.Add(Me.Label16)
         Me.PanelMain.Controls.Add(Me.Label12)
@@ -1349,7 +1387,7 @@ Partial Class JOBBILL
         Me.PanelMain.Controls.Add(Me.DgvPack)
         Me.PanelMain.Location = New System.Drawing.Point(8, 54)
         Me.PanelMain.Name = "PanelMain"
-        Me.PanelMain.Size = New System.Drawing.Size(1045, 571)
+        Me.PanelMain.Size = New System.Drawing.Size(1335, 571)
         Me.PanelMain.TabIndex = 40
         '
         'PnlHeader
@@ -1415,6 +1453,7 @@ Partial Class JOBBILL
         Me.LblBillno.Location = New System.Drawing.Point(1065, 27)
         Me.LblBillno.Name = "LblBillno"
         Me.LblBillno.Size = New System.Drawing.Size(90, 22)
+        Me.LblBillno.Visible = False
         '
         'Label10
         '
@@ -1446,7 +1485,7 @@ Partial Class JOBBILL
         Me.TxtShip2.Font = New System.Drawing.Font("Calibri", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.TxtShip2.ForeColor = System.Drawing.Color.RoyalBlue
         Me.TxtShip2.HideSelection = False
-        Me.TxtShip2.Location = New System.Drawing.Point(595, 27)
+        Me.TxtShip2.Location = New System.Drawing.Point(473, 121)
         Me.TxtShip2.MaxLength = 50
         Me.TxtShip2.Name = "TxtShip2"
         Me.TxtShip2.Size = New System.Drawing.Size(230, 23)
@@ -1592,9 +1631,9 @@ Partial Class JOBBILL
         '
         'TxtDisper
         '
-        Me.TxtDisper.Location = New System.Drawing.Point(1160, 27)
+        Me.TxtDisper.Location = New System.Drawing.Point(808, 150)
         Me.TxtDisper.Name = "TxtDisper"
-        Me.TxtDisper.Size = New System.Drawing.Size(90, 22)
+        Me.TxtDisper.Size = New System.Drawing.Size(115, 22)
         '
         'Label3
         '
@@ -1605,7 +1644,7 @@ Partial Class JOBBILL
         Me.Label3.Name = "Label3"
         Me.Label3.Size = New System.Drawing.Size(30, 17)
         Me.Label3.TabIndex = 179
-        Me.Label3.Text = "Qty"
+        Me.Label3.Text = "Disc Amt"
         Me.Label3.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
         'DgvOffer
@@ -2277,6 +2316,7 @@ Partial Class JOBBILL
         Me.TextBox1.Location = New System.Drawing.Point(473, 121)
         Me.TextBox1.Name = "TextBox1"
         Me.TextBox1.Size = New System.Drawing.Size(115, 22)
+        Me.TextBox1.Visible = False
         Me.Controls.Add(Me.TextBox1)
         '
         'Label25
@@ -2431,6 +2471,7 @@ Partial Class JOBBILL
         Me.Label1.Size = New System.Drawing.Size(22, 17)
         Me.Label1.TabIndex = 106
         Me.Label1.Text = "To"
+        Me.Label1.Visible = False
         Me.Controls.Add(Me.Label1)
         '
         'TxtRemark
@@ -2445,9 +2486,9 @@ Partial Class JOBBILL
         '
         'TxtIdisamt
         '
-        Me.TxtIdisamt.Location = New System.Drawing.Point(1255, 27)
+        Me.TxtIdisamt.Location = New System.Drawing.Point(808, 179)
         Me.TxtIdisamt.Name = "TxtIdisamt"
-        Me.TxtIdisamt.Size = New System.Drawing.Size(85, 22)
+        Me.TxtIdisamt.Size = New System.Drawing.Size(115, 22)
         '
         'TxtMob
         '
@@ -2471,7 +2512,7 @@ Partial Class JOBBILL
         Me.Label33.Name = "Label33"
         Me.Label33.Size = New System.Drawing.Size(51, 17)
         Me.Label33.TabIndex = 175
-        Me.Label33.Text = "Job No"
+        Me.Label33.Text = "LPO No"
         Me.Label33.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
         'ChkIss
@@ -2509,11 +2550,13 @@ Partial Class JOBBILL
         Me.Controls.Add(Me.Label9)
         Me.Controls.Add(Me.TxtShip3)
         Me.Controls.Add(Me.txtorderno)
-        Me.Controls.Add(Me.PanelMain)
-        Me.Controls.Add(Me.PnlHeader)
         Me.Controls.Add(Me.LblBillno)
         Me.Controls.Add(Me.TxtShip2)
         Me.Controls.Add(Me.TxtDisper)
+        Me.Controls.Add(Me.TxtIdisamt)
+        Me.Controls.Add(Me.TxtMob)
+        Me.Controls.Add(Me.PanelMain)
+        Me.Controls.Add(Me.PnlHeader)
         Me.Controls.Add(Me.GrpCancel)
         Me.Controls.Add(Me.FraStock)
         Me.Controls.Add(Me.PanelAddLess)
@@ -2522,9 +2565,6 @@ Partial Class JOBBILL
         Me.Controls.Add(Me.Label26)
         Me.Controls.Add(Me.CmbBtyp)
         Me.Controls.Add(Me.FraSub)
-        Me.Controls.Add(Me.TxtIdisamt)
-        Me.Controls.Add(Me.TxtMob)
-        Me.Controls.Add(Me.ChkIss)
         Me.Name = "JOBBILL"
         Me.Text = "JOBBILL"
         CType(Me.DgStock, System.ComponentModel.ISupportInitialize).EndInit()

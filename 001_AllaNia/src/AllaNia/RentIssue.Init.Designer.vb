@@ -740,11 +740,10 @@ Partial Class RentIssue
         '
         Me.PanelStock.Controls.Add(Me.Label17)
         Me.PanelStock.Controls.Add(Me.LblPack1)
-        Me.PanelStock.Location = New System.Drawing.Point(5, 425)
+        Me.PanelStock.Location = New System.Drawing.Point(400, 472)
         Me.PanelStock.Name = "PanelStock"
-        Me.PanelStock.Size = New System.Drawing.Size(739, 40)
+        Me.PanelStock.Size = New System.Drawing.Size(580, 40)
         Me.PanelStock.TabIndex = 174
-        Me.PanelStock.Visible = False
         '
         'Label17
         '
