@@ -52,11 +52,13 @@ Partial Public Class DBService
     ''' <summary>
     ''' The product code that a typed code or barcode stands for: a product code, the product's
     ''' barcode, one of its extra barcodes, or a stock batch's barcode or company barcode (then
-    ''' Stid is that batch). A code that is none of these comes back as it was given.
+    ''' Stid is that batch, else 0: the batch of the code typed before is not kept). A code that is
+    ''' none of these comes back as it was given.
     ''' </summary>
     Public Function FsGetBarcode(ByVal sCons As String, ByVal Code As String, ByRef Stid As Double, ByVal Brcod As String, ByRef Copt As String,
                                  ByVal wusr As String, ByVal wpwd As String) As String
         Dim C As String = Trim(Code)
+        Stid = 0
         If C = "" Then Return ""
         Using Cn As NpgsqlConnection = Connect(sCons)
             Dim Pm As Object = Scalar(Cn, "select pm_cod from promas where pm_cod = @c", "c", C)
@@ -551,8 +553,9 @@ Partial Public Class DBService
             "union all select 'Group', ge_cod, ge_nm from genmas union all select 'Sub Group', sg_cod, sg_nm from sgroup order by 1, 3")
     End Function
 
-    Private Const SubcatProducts As String = "select SC_COD, SC_NM, PM_COD, PM_NM, coalesce(ST_BRCOD, '') as BRCOD, PM_BARCODE as PARTNO, " &
-        "PM_SRT as ""Rate"", coalesce(sum(ST_QTY), 0) as ""Stock"", PM_CRT as C_PRICE from PROMAS join SUBCAT on SC_COD = PM_SUBCAT " &
+    ''' <summary>The columns are spelt as the screens look them up (PM_cod, PM_nm, brcod, C_Price): Fill gives each the spelling it first has here.</summary>
+    Private Const SubcatProducts As String = "select SC_COD, SC_NM, PM_cod, PM_nm, coalesce(ST_BRCOD, '') as brcod, PM_BARCODE as PARTNO, " &
+        "PM_SRT as ""Rate"", coalesce(sum(ST_QTY), 0) as ""Stock"", PM_CRT as C_Price from PROMAS join SUBCAT on SC_COD = PM_SUBCAT " &
         "left join STOMAS on ST_COD = PM_COD where (@code = '' or SC_COD = @code) " &
         "group by SC_COD, SC_NM, PM_COD, PM_NM, ST_BRCOD, PM_BARCODE, PM_SRT, PM_CRT order by SC_NM, PM_NM, BRCOD"
 

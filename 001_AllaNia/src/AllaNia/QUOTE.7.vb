@@ -188,16 +188,16 @@ Partial Public Class QUOTE
             .Item("PM_nm").HeaderText = "Item"
             .Item("brcod").HeaderText = "Branch"
 
-            .Item("PM_NM").Width = 500
+            .Item("PM_nm").Width = 500
             .Item("PARTNO").Width = 200
             .Item("SC_COD").Visible = False
             .Item("SC_NM").Visible = False
 
             .Item("Stock").HeaderCell.Style.Alignment = DataGridViewContentAlignment.BottomRight
-            .Item("stock").DefaultCellStyle.Alignment = DataGridViewContentAlignment.BottomRight
+            .Item("Stock").DefaultCellStyle.Alignment = DataGridViewContentAlignment.BottomRight
             ' Str puts a leading space before positive numbers, hence Trim. For example, m_Iqtypos
             ' = 3 gives "N3", shown as 1,234.500.
-            .Item("stock").DefaultCellStyle.Format = "N" & Trim(Str(m_Iqtypos))
+            .Item("Stock").DefaultCellStyle.Format = "N" & Trim(Str(m_Iqtypos))
             .Item("Rate").HeaderCell.Style.Alignment = DataGridViewContentAlignment.BottomRight
             .Item("Rate").DefaultCellStyle.Alignment = DataGridViewContentAlignment.BottomRight
             ' Rates use the Decpos in force when the search runs, so the currency should be
