@@ -85,6 +85,12 @@ Partial Public Class POSNEW
                 ClearAll()
                 ClearFlex()
                 ClearItems()
+                ' The next bill starts on the entry panel with the pay buttons, as the pay panels' Exit leaves it.
+                FraCashPayment.Visible = False
+                FraCardpayment.Visible = False
+                PnlSub2.Visible = False
+                Panelpaybuttons.Enabled = True
+                PnlSub.Visible = True
                 TxtPc.Focus()
 
 
@@ -182,14 +188,14 @@ Partial Public Class POSNEW
 
     Private Sub DgStock_DoubleClick(sender As Object, e As EventArgs) Handles DgStock.DoubleClick
         ' Double-click and F12 both add the selected stock row.
-        Stid = Module1.rnull(DgStock.Rows(DgStock.CurrentRow.Index).Cells("st_id").Value)
+        Stid = Module1.rnull(DgStock.Rows(DgStock.CurrentRow.Index).Cells("ST_ID").Value)
         FraStock.Visible = False
         AddtoGrid(1)
     End Sub
 
     Private Sub DgStock_KeyDown(sender As Object, e As KeyEventArgs) Handles DgStock.KeyDown
         If e.KeyCode = Keys.F12 Then
-            Stid = Module1.rnull(DgStock.Rows(DgStock.CurrentRow.Index).Cells("st_id").Value)
+            Stid = Module1.rnull(DgStock.Rows(DgStock.CurrentRow.Index).Cells("ST_ID").Value)
             FraStock.Visible = False
             AddtoGrid(1)
         End If

@@ -348,7 +348,9 @@ Partial Public Class POSNEW
     End Sub
 
     Private Sub POS_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-
+        ' Mono validates every box of the form when it closes: the refusal of an empty one (the item
+        ' box, a hidden panel's) would keep the screen open, so the close goes on.
+        e.Cancel = False
 
     End Sub
 
@@ -356,6 +358,8 @@ Partial Public Class POSNEW
         ' The form sees keys typed in child controls only while KeyPreview is on.
         If e.KeyCode = Keys.Escape Then
             If MsgBox("Do You Want to Exit", vbQuestion + vbYesNo + vbDefaultButton2) = vbYes Then
+                ' As with Close: the boxes' checks, which Mono runs on closing, let Close through.
+                BtnClose.Select()
                 Me.Close()
             Else
             End If
