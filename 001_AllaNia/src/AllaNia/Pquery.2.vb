@@ -323,7 +323,7 @@ Partial Public Class Pquery
                 .Item("su_nm").ReadOnly = True
                 .Item("su_nm").DisplayIndex = 15
 
-                .Item("ST_VN").ReadOnly = True
+                .Item("st_vn").ReadOnly = True
 
 
             End With

@@ -855,7 +855,6 @@ Partial Class Pquery
         '
         'PnlTrn
         '
-        Me.PnlTrn.Controls.Add(Me.DgvRpt)
         Me.PnlTrn.Controls.Add(Me.GridControl1)
         Me.PnlTrn.BackColor = System.Drawing.Color.White
         Me.PnlTrn.Location = New System.Drawing.Point(5, 300)
@@ -865,7 +864,7 @@ Partial Class Pquery
         '
         'DgvRpt
         '
-        Me.DgvRpt.Location = New System.Drawing.Point(0, 0)
+        Me.DgvRpt.Location = New System.Drawing.Point(5, 300)
         Me.DgvRpt.Name = "DgvRpt"
         Me.DgvRpt.Size = New System.Drawing.Size(500, 300)
         Me.DgvRpt.TabIndex = 66
@@ -1058,6 +1057,7 @@ Partial Class Pquery
         Me.Controls.Add(Me.PnlBrstock)
         Me.Controls.Add(Me.FraSub)
         Me.Controls.Add(Me.PanelBottom)
+        Me.Controls.Add(Me.DgvRpt)
         Me.Controls.Add(Me.PnlTrn)
         Me.Controls.Add(Me.PanelMain)
         Me.KeyPreview = True
