@@ -248,6 +248,8 @@ Partial Public Class BillEdit
     End Sub
 
     Private Sub TxtCrCode_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtCrCode.Validating
+        ' A loaded bill calls this with e as Nothing: a refusal then keeps nothing (a POS bill has no customer account).
+        If e Is Nothing Then e = New System.ComponentModel.CancelEventArgs()
         ' Validation is skipped when focus moves to these controls, so the user can leave without
         ' a valid code.
         If ActiveControl Is BtnCancel Or ActiveControl Is btnexit Or ActiveControl Is BtnCopy Or ActiveControl Is CmbBtyp Then Exit Sub

@@ -298,6 +298,8 @@ cloop:
     End Sub
     Private Sub TxtRc_Validating(sender As Object, e As CancelEventArgs) Handles TxtRc.Validating
         'Validating
+        ' A loaded bill calls this with e as Nothing: a refusal then keeps nothing (a POS bill may have no salesman).
+        If e Is Nothing Then e = New CancelEventArgs()
         If ActiveControl Is btnexit Or ActiveControl Is CmdCust Then Exit Sub
         Repdatafn.GetRepMas(TxtRc.Text, RepData)
         If RepData.CRM_EXIST = False Then
