@@ -21,9 +21,6 @@ Partial Public Class JOBCONVERSION
         dtpack.Columns.Add(New DataColumn("ST_RN", GetType(String)))
         dtpack.Columns.Add(New DataColumn("ST_BDT", GetType(String)))
         dtpack.Columns.Add(New DataColumn("ST_ID", GetType(String)))
-        ' The grid is bound before the rows are added, and the binding creates the columns that
-        ' the With block below looks up by name, so the With block must stay after this line.
-        DgStock.DataSource = dtpack
         qty = 0
         For Each Roww As DataRow In dt1.Rows
 
@@ -37,6 +34,10 @@ Partial Public Class JOBCONVERSION
                              rnull(Roww.Item("ST_ID")))
 
         Next
+        ' The grid is bound once its rows are in (Mono leaves a grid filled after binding without a
+        ' current row, which Enter reads); the binding creates the columns that the With block
+        ' below looks up by name, so the With block must stay after this line.
+        DgStock.DataSource = dtpack
         LblStock.Text = TransformN(Tstock, 8, 0, True, "")
         LblStock.Tag = TUstock
         Dim W, X, Z As Double
