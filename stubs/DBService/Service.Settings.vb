@@ -119,9 +119,9 @@ Partial Public Class DBService
         End Using
     End Function
 
-    ''' <summary>The transaction tables (with their date columns, or their head's date for lines that have none) that LEDGERCLOSING empties up to its date.</summary>
+    ''' <summary>The transaction tables (with their date columns, or their head's date for lines that have none) that LEDGERCLOSING empties up to its date, a bill's lines before their head.</summary>
     Private Shared ReadOnly ClosedTables As String()() = {
-        New String() {"salhead", "sh_dt"}, New String() {"saldet", "sd_dt"}, New String() {"rcthead", "rh_dt"}, New String() {"rctdet", "rd_dt"},
+        New String() {"saldet", "sd_dt"}, New String() {"salhead", "sh_dt"}, New String() {"rcthead", "rh_dt"}, New String() {"rctdet", "rd_dt"},
         New String() {"adjdet", "ad_dt"}, New String() {"adjhead", "ah_dt"}, New String() {"cashierhead", "ca_dt"}, New String() {"col", "co_dt"},
         New String() {"credit", "cr_dt"}, New String() {"jobinwarddet", "(select jh_bdt from jobinwardhead where jh_id = jd_hid)"},
         New String() {"jobinwardhead", "jh_bdt"}, New String() {"joboutwarddet", "(select joh_dt from joboutwardhead where joh_id = jod_hid)"},
