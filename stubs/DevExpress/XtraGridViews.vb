@@ -86,6 +86,7 @@ Namespace DevExpress.XtraGrid.Views.Base
         Private m_PendingValue As Object
         Private m_HasPending As Boolean
         Private m_Editing As Boolean
+        Private m_Validating As Boolean
         Private ReadOnly m_HookedEditors As New List(Of Control)
         Private m_EditStartText As String
         Private m_ShowNewRow As Boolean
@@ -254,7 +255,8 @@ Namespace DevExpress.XtraGrid.Views.Base
         Friend Sub EnsureLayout()
             EnsureData()
             Dim g = Grid
-            If g Is Nothing OrElse Not m_LayoutDirty Then Exit Sub
+            ' While an edit is checked the grid is laid out afterwards (ValidateEdit), not under its editor.
+            If g Is Nothing OrElse Not m_LayoutDirty OrElse m_Validating Then Exit Sub
             m_LayoutDirty = False
             m_Building = True
             Try
@@ -827,10 +829,27 @@ Namespace DevExpress.XtraGrid.Views.Base
         ''' <summary>Called when an edited value is about to be committed: ValidatingEditor may change or refuse it.</summary>
         Friend Sub ValidateEdit(e As DataGridViewCellValidatingEventArgs)
             If Not m_Editing OrElse Convert.ToString(e.FormattedValue) = m_EditStartText Then Exit Sub
+            ' The edit being checked is not ended by what the handler does meanwhile (a search it opens).
+            If m_Validating Then e.Cancel = True : Exit Sub
             Dim args As New BaseContainerValidateEditorEventArgs(e.FormattedValue)
-            RaiseEvent ValidatingEditor(Me, args)
+            m_Validating = True
+            Try
+                RaiseEvent ValidatingEditor(Me, args)
+                ' A value the handler put in place of the typed one (a code picked from a search) is checked
+                ' as a typed one is, so its line is filled and goes on.
+                If args.Valid AndAlso Convert.ToString(args.Value) <> "" AndAlso Convert.ToString(args.Value) <> Convert.ToString(e.FormattedValue) Then
+                    Dim picked As New BaseContainerValidateEditorEventArgs(args.Value)
+                    RaiseEvent ValidatingEditor(Me, picked)
+                    args = picked
+                End If
+            Finally
+                m_Validating = False
+            End Try
+            If m_LayoutDirty Then GridControl.ScheduleLayout()
             If Not args.Valid Then
                 e.Cancel = True
+                ' The editor keeps the value the handler left in it (an empty search clears it).
+                If Grid?.EditingControl IsNot Nothing Then Grid.EditingControl.Text = Convert.ToString(args.Value)
                 If Grid IsNot Nothing Then Grid.Rows(e.RowIndex).ErrorText = args.ErrorText
                 Exit Sub
             End If
