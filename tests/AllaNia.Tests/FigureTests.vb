@@ -5,17 +5,10 @@ Imports allaNia
 ''' offer in the books, the stock ledger within a day, cash bills in Customer Wise GP, an order received
 ''' in full and a bank receipt's cheque number. Codes start with F48 so no other test meets them.</summary>
 Public Class FigureTests
-    Private Shared Sub Sql(ParamArray s() As String)
-        Dim Srv As New DBService.DBService With {.Url = m_URL}
-        For Each x In s
-            Assert.True(Srv.fbUPDAquery(m_Constring, x, "", ""), x)
-        Next
-    End Sub
-
     ''' <summary>Product code at rate with qty in stock at HO, sold to the sales account F48SALES.</summary>
     Private Shared Sub Product(code As String, rate As Double, qty As Double)
         Account("F48SALES", "F48 SALES ACCOUNT", "SA")
-        Sql("insert into promas (pm_cod, pm_nm, pm_un, pm_srt, pm_mrp, pm_saaccod) select '" & code & "', 'ITEM " & code & "', 1, " & rate & ", " & rate & ", 'F48SALES' where not exists (select 1 from promas where pm_cod = '" & code & "')",
+        Exec("insert into promas (pm_cod, pm_nm, pm_un, pm_srt, pm_mrp, pm_saaccod) select '" & code & "', 'ITEM " & code & "', 1, " & rate & ", " & rate & ", 'F48SALES' where not exists (select 1 from promas where pm_cod = '" & code & "')",
             "insert into stomas (st_cod, st_pmid, st_brcod, st_qty, st_nrt, st_srt, st_mrp) select '" & code & "', pm_id, 'HO', " & qty & ", " & rate / 2 & ", " & rate & ", " & rate & " from promas where pm_cod = '" & code & "' and not exists (select 1 from stomas where st_cod = '" & code & "')")
     End Sub
 
@@ -161,7 +154,7 @@ Public Class FigureTests
                                   "insert into offerlink (ol_omid, ol_typ, ol_code, ol_name) select om_id, 0, 'F48OF', 'ITEM F48OF' from offermas where om_name = 'F48 OFFER' and not exists (select 1 from offerlink where ol_code = 'F48OF')"}
                        Assert.True(Srv.fbUPDAquery(m_InvConstring, s, "", ""), s)
                    Next
-                   Sql("update sysc set sy_discode = 'F48DIS'")
+                   Exec("update sysc set sy_discode = 'F48DIS'")
                    Try
                        Dim p = OpenFrom(Of POSNEW)(m.POSBillingToolStripMenuItem)
                        p.TxtRc.Text = "R01"
@@ -171,7 +164,7 @@ Public Class FigureTests
                        p.TxtCashPaid2.Text = "76"
                        Save(p.BtnCashOk2)
                    Finally
-                       Sql("update sysc set sy_discode = ''")
+                       Exec("update sysc set sy_discode = ''")
                    End Try
                    Dim no = Scalar("select h.sh_no from salhead h join saldet d on d.sd_shid = h.sh_id where d.sd_pc = 'F48OF' order by h.sh_id desc")
                    Dim led = Q("select le_cod, le_amt * le_trn as bal, (select count(*) from acmas where ac_cod = le_cod) as held from ledger where le_vtyp = '02' and le_rn = '" & no & "'")
@@ -193,7 +186,7 @@ Public Class FigureTests
     <Fact>
     Public Sub The_stock_ledger_keeps_a_days_movements_in_the_order_entered()
         ' A GRN of 5 (number L9) and then a sale of 3 (number L10) on one day, the stock 2 after them.
-        Sql("delete from saldet where sd_pc = 'F48L'; delete from rctdet where rd_pc = 'F48L'; delete from rcthead where rh_grn = 'L9'; delete from stomas where st_cod = 'F48L'; delete from promas where pm_cod = 'F48L'",
+        Exec("delete from saldet where sd_pc = 'F48L'; delete from rctdet where rd_pc = 'F48L'; delete from rcthead where rh_grn = 'L9'; delete from stomas where st_cod = 'F48L'; delete from promas where pm_cod = 'F48L'",
             "insert into promas (pm_cod, pm_nm, pm_cc, pm_un) values ('F48L', 'F48 LEDGER SOAP', 'GEN', 1)",
             "insert into stomas (st_cod, st_pmid, st_brcod, st_qty, st_prt, st_dt, st_vn, st_tc) select pm_cod, pm_id, 'HO', 2, 5, '2026-06-15', 'L9', 'GR' from promas where pm_cod = 'F48L'",
             "insert into rcthead (rh_grn, rh_brcod, rh_dt, rh_sup) values ('L9', 'HO', '2026-06-15', 'S001')",
@@ -216,7 +209,7 @@ Public Class FigureTests
 
     <Fact>
     Public Sub Customer_Wise_GP_keeps_each_cash_bill_under_its_own_name()
-        Sql("delete from saldet where sd_pn = 'F48 CASH PEN'; delete from salhead where sh_no in ('F48C1', 'F48C2')",
+        Exec("delete from saldet where sd_pn = 'F48 CASH PEN'; delete from salhead where sh_no in ('F48C1', 'F48C2')",
             "insert into salhead (sh_no, sh_dt, sh_brcod, sh_cucod, sh_name, sh_typ, sh_amt) values ('F48C1', '2026-10-21', 'HO', '', 'F48 WALKIN ANU', 0, 30), ('F48C2', '2026-10-21', 'HO', '', 'F48 WALKIN BALU', 0, 50)",
             "insert into saldet (sd_shid, sd_dt, sd_slno, sd_pn, sd_qty, sd_un, sd_bun, sd_amt, sd_disamt, sd_lcost) select sh_id, sh_dt, 1, 'F48 CASH PEN', sh_amt / 10, 1, 1, sh_amt, 0, 5 from salhead where sh_no in ('F48C1', 'F48C2')")
         Ui.Run(Sub()
@@ -241,7 +234,7 @@ Public Class FigureTests
                    Account("F48SUP", "F48 SUPPLIER", "SC")
                    Account("F48PUR", "F48 PURCHASE", "PU")
                    Product("F48P", 8, 0)
-                   Sql("update acmas set ac_typ = 1 where ac_cod = 'F48SUP'", "update promas set pm_puaccod = 'F48PUR', pm_prt = 8 where pm_cod = 'F48P'",
+                   Exec("update acmas set ac_typ = 1 where ac_cod = 'F48SUP'", "update promas set pm_puaccod = 'F48PUR', pm_prt = 8 where pm_cod = 'F48P'",
                        "delete from lpodet where bi_vno = 9748; delete from lpohead where bi_vno = 9748",
                        "insert into lpohead (bi_vno, bi_brcod, bi_dt, bi_sucod, bi_flg) values (9748, 'HO', now(), 'F48SUP', 'N')",
                        "insert into lpodet (bi_vno, bi_sno, bi_pmcod, bi_qty, bi_frq, bi_rt, bi_disper) values (9748, 1, 'F48P', 6, 0, 8, 0)")

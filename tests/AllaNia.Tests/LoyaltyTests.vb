@@ -5,18 +5,14 @@ Public Class LoyaltyTests
     ''' <summary>Product code of group gc at rate, 30 in stock at HO, sold to the sales account L46SALES.</summary>
     Private Shared Sub Product(code As String, gc As String, rate As Double)
         T2.Account("L46SALES", "L46 SALES ACCOUNT", "SA")
-        Dim Srv As New DBService.DBService With {.Url = m_URL}
-        For Each s In {"insert into promas (pm_cod, pm_nm, pm_un, pm_srt, pm_mrp, pm_ig, pm_saaccod) select '" & code & "', 'ITEM " & code & "', 1, " & rate & ", " & rate & ", '" & gc & "', 'L46SALES' where not exists (select 1 from promas where pm_cod = '" & code & "')",
-                       "insert into stomas (st_cod, st_pmid, st_brcod, st_qty, st_nrt, st_srt, st_mrp) select '" & code & "', pm_id, 'HO', 30, " & rate / 2 & ", " & rate & ", " & rate & " from promas where pm_cod = '" & code & "' and not exists (select 1 from stomas where st_cod = '" & code & "')"}
-            Assert.True(Srv.fbUPDAquery(m_Constring, s, "", ""), s)
-        Next
+        Exec("insert into promas (pm_cod, pm_nm, pm_un, pm_srt, pm_mrp, pm_ig, pm_saaccod) select '" & code & "', 'ITEM " & code & "', 1, " & rate & ", " & rate & ", '" & gc & "', 'L46SALES' where not exists (select 1 from promas where pm_cod = '" & code & "')",
+             "insert into stomas (st_cod, st_pmid, st_brcod, st_qty, st_nrt, st_srt, st_mrp) select '" & code & "', pm_id, 'HO', 30, " & rate / 2 & ", " & rate & ", " & rate & " from promas where pm_cod = '" & code & "' and not exists (select 1 from stomas where st_cod = '" & code & "')")
     End Sub
 
     <Fact>
     Public Sub A_tier_1_members_bill_takes_the_types_discount_for_the_group_of_a_product()
         Ui.Run(Sub()
                    Dim m = T2.Admin()
-                   Dim Srv As New DBService.DBService With {.Url = m_URL}
                    Dim was = Screens.Scalar("select coalesce(sy_cusloy, 0) from sysc")
                    Try
                        Product("L46A", "L46G", 10)
@@ -37,11 +33,9 @@ Public Class LoyaltyTests
                        Assert.Equal("L46X", Trim(RnullS(f.DgvDet.Rows(1).Cells("LD_CATCOD").Value)))
                        Assert.Equal(10.0, Val(f.DgvDet.Rows(0).Cells("LD_PER").Value))
                        f.Close()
-                       For Each s In {"delete from loyaltymas where lm_cod = 'L46M'",
-                                      "insert into loyaltymas (lm_cod, lm_nm, lm_mobile, lm_inactive, lm_ltyp) values ('L46M', 'L46 MEMBER', '9000000461', 0, " & id & ")",
-                                      "update sysc set sy_cusloy = 1"}
-                           Assert.True(Srv.fbUPDAquery(m_Constring, s, "", ""), s)
-                       Next
+                       Exec("delete from loyaltymas where lm_cod = 'L46M'",
+                            "insert into loyaltymas (lm_cod, lm_nm, lm_mobile, lm_inactive, lm_ltyp) values ('L46M', 'L46 MEMBER', '9000000461', 0, " & id & ")",
+                            "update sysc set sy_cusloy = 1")
                        m.BillingToolStripMenuItem.PerformClick()
                        Dim b = m.MdiChildren.OfType(Of Billing)().Last()
                        TypeIn(b.TxtMob, "9000000461")
@@ -67,7 +61,7 @@ Public Class LoyaltyTests
                        Assert.Equal(2.0, CDbl(bill("sh_disamt")))
                        Assert.Equal(2.0, CDbl(bill("sd_disamt")))
                    Finally
-                       Assert.True(Srv.fbUPDAquery(m_Constring, "update sysc set sy_cusloy = " & was, "", ""))
+                       Exec("update sysc set sy_cusloy = " & was)
                        Ui.CloseModalForms = True
                        Try
                            CloseAll()

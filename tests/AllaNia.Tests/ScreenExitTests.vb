@@ -3,13 +3,6 @@ Imports allaNia
 ''' <summary>Screens that ended, froze or trapped the program in a user's hands (issue 47): each run to its
 ''' end as a user does it. Codes start with X7.</summary>
 Public Class ScreenExitTests
-    Private Shared Sub Exec(ParamArray sqls() As String)
-        Dim Srv As New DBService.DBService With {.Url = m_URL}
-        For Each s In sqls
-            Assert.True(Srv.fbUPDAquery(m_Constring, s, "", ""), s)
-        Next
-    End Sub
-
     ''' <summary>Product code at rate, sold to X7SALES, with one stock batch at HO for each rate given.</summary>
     Private Shared Sub Product(code As String, rate As Double, ParamArray batchRates() As Double)
         T2.Account("X7SALES", "X7 SALES ACCOUNT", "SA")

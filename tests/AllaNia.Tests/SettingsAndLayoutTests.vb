@@ -4,11 +4,6 @@ Imports allaNia
 ''' a fresh debit or credit note's first line and total, date boxes drawn empty, and the screens' boxes
 ''' a user must be able to click. Codes start with T49 so no other test meets them.</summary>
 Public Class SettingsAndLayoutTests
-    Private Shared Sub Exec(sql As String)
-        Dim Srv As New DBService.DBService With {.Url = m_URL}
-        Assert.True(Srv.fbUPDAquery(m_Constring, sql, "QUERY_USER", "QUERY_PASSWORD"), sql)
-    End Sub
-
     ''' <summary>What a mouse click at the middle of c reaches: the deepest visible control there.</summary>
     Private Shared Function Hit(f As Form, c As Control) As Control
         Dim p = c.PointToScreen(New Point(c.Width \ 2, c.Height \ 2))

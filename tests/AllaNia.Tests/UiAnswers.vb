@@ -14,6 +14,14 @@ Public Module Screens
         Return f
     End Function
 
+    ''' <summary>Runs statements of literal values made by the test through the program's client (fbUPDAquery), each asserted done.</summary>
+    Public Sub Exec(ParamArray sqls() As String)
+        Dim Srv As New DBService.DBService With {.Url = m_URL}
+        For Each s In sqls
+            Assert.True(Srv.fbUPDAquery(m_Constring, s, "", ""), s)
+        Next
+    End Sub
+
     ''' <summary>The rows of a query run by the program's client (fvGetAQUERY) on the given catalog.</summary>
     Public Function Rows(sql As String, Optional cons As String = Nothing) As DataRowCollection
         Dim Srv As New DBService.DBService With {.Url = m_URL}

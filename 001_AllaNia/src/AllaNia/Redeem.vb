@@ -19,7 +19,7 @@ Public Class Redeem
     End Sub
 
     Private Sub Redeem_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        Me.AutoValidate = Windows.Forms.AutoValidate.Disable
+        ' The member box's refusal, which Mono checks again on closing, does not keep the screen open.
         e.Cancel = False
     End Sub
 
