@@ -517,8 +517,8 @@ Partial Public Class DBService
                     Dim Bdt As Object = If(IsDBNull(H("trh_bdt")), CObj(Pdt), H("trh_bdt"))
                     Dim Grn As String = CStr(Scalar(Cn, "select (coalesce(max(rh_grn::text::numeric), 0) + 1)::text from rcthead where rh_brcod = @br and rh_grn ~ '^[0-9]{1,18}$'", "br", Brcod))
                     Dim Rhid As Integer = CInt(Scalar(Cn, "insert into rcthead (rh_grn, rh_vn, rh_brcod, rh_dt, rh_bdt, rh_rn, rh_sup, rh_suid, rh_typ, rh_tot, rh_disamt, rh_taxamt, " &
-                        "rh_add, rh_less, rh_exp, rh_coi, rh_ordno, rh_craccode, rh_remark, rh_curcod, rh_currate, rh_usr) select @grn, trh_vn, trh_brcod, @dt, @bdt, trh_rn, trh_sup, @suid, " &
-                        "trh_typ, trh_tot, trh_disamt, trh_taxamt, trh_add, trh_less, trh_exp, trh_coi, trh_ordno, trh_craccode, trh_remark, trh_curcod, trh_currate, @usr " &
+                        "rh_add, rh_less, rh_exp, rh_coi, rh_ordno, rh_craccode, rh_remark, rh_curcod, rh_currate, rh_importid, rh_importtype, rh_usr) select @grn, trh_vn, trh_brcod, @dt, @bdt, trh_rn, trh_sup, @suid, " &
+                        "trh_typ, trh_tot, trh_disamt, trh_taxamt, trh_add, trh_less, trh_exp, trh_coi, trh_ordno, trh_craccode, trh_remark, trh_curcod, trh_currate, trh_importid, trh_importtype, @usr " &
                         "from trcthead where trh_vn = @vn returning rh_id", "grn", Grn, "dt", Pdt, "bdt", Bdt, "suid", Suid, "usr", Usr, "vn", Vn))
                     Dim Debits As New List(Of KeyValuePair(Of String, Double))
                     Dim Lines As DataTable = Fill(Cn, "select d.*, p.pm_id, coalesce(nullif(p.pm_un, 0), 1) as pm_un, coalesce(p.pm_puaccod, '') as pm_puaccod, t.tx_pucod, " &
@@ -1238,13 +1238,14 @@ Partial Public Class DBService
 
     ''' <summary>
     ''' The bills made out to this branch (BrAcCode, its account code) by another branch that no GRN has
-    ''' taken in yet (trh_importid, trh_importtype), for GRN Entry's Import list.
+    ''' taken in yet (a GRN entry's trh_importid, trh_importtype or a posted GRN's rh_importid, rh_importtype), for GRN Entry's Import list.
     ''' </summary>
     Public Function fvImportBillHEAD(ByVal sConnStr As String, ByVal BrAcCode As String) As DataSet
         Using Cn As NpgsqlConnection = Connect(sConnStr)
             Return Fill(Cn, "select b.br_nm as ""Branch"", i.sh_id as ""SH_ID"", i.sh_no as ""BillNo"", i.sh_dt as ""Date"", i.sh_amt as ""Amount"", i.sh_brcod as ""Br_Cod"", i.typ as ""Type"" " &
             "from (" & BranchBills & ") i left join brmas b on b.br_cod = i.sh_brcod " &
-            "where not exists (select 1 from trcthead r where r.trh_importid = i.sh_id and r.trh_importtype = i.typ) order by i.sh_dt, i.sh_id",
+            "where not exists (select 1 from trcthead r where r.trh_importid = i.sh_id and r.trh_importtype = i.typ) " &
+            "and not exists (select 1 from rcthead r where r.rh_importid = i.sh_id and r.rh_importtype = i.typ and r.rh_flg <> 'C') order by i.sh_dt, i.sh_id",
             "SH_ID Br_Cod", New Object() {"ac", Trim(BrAcCode)})
         End Using
     End Function
@@ -1276,9 +1277,10 @@ Partial Public Class DBService
     End Function
 
     ' The packs of product @pc sent to branch @br on branch transfers (tfrhead, not cancelled) that no
-    ' GRN there has taken in yet (goods in transit).
+    ' GRN entry or posted GRN there has taken in yet (goods in transit).
     Private Const InTransit As String = "coalesce((select sum(coalesce(d.sd_qty, 0) + coalesce(d.sd_frq, 0)) from tfrdet d join tfrhead h on h.sh_id = d.sd_shid " &
-        "where d.sd_pc = @pc and h.sh_cucod = @br and coalesce(h.sh_flg, '') <> 'C' and not exists (select 1 from trcthead r where r.trh_importid = h.sh_id and r.trh_importtype = 2)), 0) " &
+        "where d.sd_pc = @pc and h.sh_cucod = @br and coalesce(h.sh_flg, '') <> 'C' and not exists (select 1 from trcthead r where r.trh_importid = h.sh_id and r.trh_importtype = 2) " &
+        "and not exists (select 1 from rcthead r where r.rh_importid = h.sh_id and r.rh_importtype = 2 and r.rh_flg <> 'C')), 0) " &
         "/ coalesce((select nullif(pm_un, 0) from promas where pm_cod = @pc), 1)"
 
     ''' <summary>Indent's goods in transit of product pmcod to branch BRCOD (git), one row.</summary>

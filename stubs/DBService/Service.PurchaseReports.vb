@@ -216,10 +216,10 @@ Partial Public Class DBService
     ' the order it was entered in (ord): the sales (cancelled bills and the lines of an invoiced delivery
     ' note, whose note took the stock, left out) and delivery note lines that took stock from a batch
     ' (saldet, dcsaldet of sql/accounts.Sales.sql; issues, with their value at the selling rate);
-    ' the GRN lines (rctdet; receipts), a cancelled GRN's lines taken back out; and as other receipts
+    ' the GRN lines (rctdet; receipts), a cancelled GRN's lines taken back out when it was cancelled; and as other receipts
     ' and other issues the posted stock adjustments and PDT entries (adjdet, stkentrydet of
     ' sql/accounts.Purchase.sql), purchase returns (pretdet), sales returns (sretdet, cancelled ones left out) and branch
-    ' transfers out of @bc and into it (tfrdet, the head's sh_cucod the branch it went to).
+    ' transfers out of @bc (tfrdet; the branch a transfer went to takes it in by its GRN).
     Private Const StockMoves As String = "mv as (" &
         "select sd_pc as cod, sd_dt as dt, sd_no::text as vno, 'Sales' as typ, 0::float8 as rct, 0::float8 as othrct, " &
         "coalesce(sd_qty, 0) + coalesce(sd_frq, 0) as iss, 0::float8 as othiss, coalesce(sd_qty, 0) * coalesce(sd_srt, 0) as issval, sd_entry as ord " &
@@ -233,7 +233,7 @@ Partial Public Class DBService
         "where h.ah_flg = 'Y' and (@bc = '' or h.ah_brcod = @bc) " &
         "union all select d.rd_pc, d.rd_dt, d.rd_grn::text, 'GRN', (d.rd_qty + d.rd_frq + coalesce(s.st_repl, 0)) * coalesce(nullif(d.rd_bun, 0), 1), 0, 0, 0, 0, d.rd_entry " &
         "from rctdet d left join stomas s on s.st_id = d.rd_stid where (@bc = '' or d.rd_brcod = @bc) " &
-        "union all select d.rd_pc, d.rd_dt, d.rd_grn::text, 'GRN Cancel', 0, 0, 0, (d.rd_qty + d.rd_frq) * coalesce(nullif(d.rd_bun, 0), 1), 0, d.rd_entry " &
+        "union all select d.rd_pc, coalesce(h.rh_cdt, d.rd_dt), d.rd_grn::text, 'GRN Cancel', 0, 0, 0, (d.rd_qty + d.rd_frq) * coalesce(nullif(d.rd_bun, 0), 1), 0, coalesce(h.rh_centry, d.rd_entry) " &
         "from rctdet d join rcthead h on h.rh_id = d.rd_rhid where h.rh_flg = 'C' and (@bc = '' or d.rd_brcod = @bc) " &
         "union all select d.rd_pc, d.rd_dt, d.rd_no::text, 'Purchase Return', 0, 0, 0, (d.rd_qty + d.rd_frq) * coalesce(nullif(d.rd_bun, 0), 1), 0, d.rd_entry " &
         "from pretdet d join prethead h on h.rh_id = d.rd_rhid where coalesce(h.rh_flg, '') <> 'C' and (@bc = '' or d.rd_brcod = @bc) " &
@@ -241,8 +241,6 @@ Partial Public Class DBService
         "from sretdet where coalesce(sd_stid, 0) <> 0 and (@bc = '' or sd_brcod = @bc) and not exists (select 1 from srethead where sh_id = sd_shid and sh_flg = 'C') " &
         "union all select d.sd_pc, d.sd_dt, d.sd_no::text, 'Branch Transfer Out', 0, 0, 0, coalesce(d.sd_qty, 0) + coalesce(d.sd_frq, 0), 0, d.sd_entry " &
         "from tfrdet d join tfrhead h on h.sh_id = d.sd_shid where coalesce(d.sd_stid, 0) <> 0 and coalesce(h.sh_flg, '') <> 'C' and (@bc = '' or d.sd_brcod = @bc) " &
-        "union all select d.sd_pc, d.sd_dt, d.sd_no::text, 'Branch Transfer In', 0, coalesce(d.sd_qty, 0) + coalesce(d.sd_frq, 0), 0, 0, 0, d.sd_entry " &
-        "from tfrdet d join tfrhead h on h.sh_id = d.sd_shid where coalesce(h.sh_flg, '') <> 'C' and (@bc = '' or h.sh_cucod = @bc) " &
         "union all select d.sd_pc, h.sh_dt, h.sh_vn::text, 'PDT Conversion', 0, greatest(d.sd_qty - d.sd_bqty, 0), 0, greatest(d.sd_bqty - d.sd_qty, 0), 0, d.sd_entry " &
         "from stkentrydet d join stkentry h on h.sh_vn = d.sd_vn and h.sh_brcod = d.sd_brcod where h.sh_uflg = 'Y' and (@bc = '' or h.sh_brcod = @bc))"
 

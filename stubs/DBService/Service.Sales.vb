@@ -70,7 +70,7 @@ Partial Public Class DBService
     ''' TRD_*; Paydet: PAY_COD, PAY_QTY, PAY_RATE, PAY_AMT, PAY_CARDNO; AddlessDet: ac_cod, ac_amt,
     ''' ac_rem, ac_acid). Billtype 0 is a sales bill (salhead/saldet, its payments in credit, its
     ''' ledger posting as a sales voucher '02'), 1 a branch transfer to the branch whose account is
-    ''' Crcode (tfrhead/tfrdet under that branch's code, the stock added there), 2 a delivery note (dcsalhead/dcsaldet, stock held in
+    ''' Crcode (tfrhead/tfrdet under that branch's code; that branch's GRN takes the stock in), 2 a delivery note (dcsalhead/dcsaldet, stock held in
     ''' st_dcqty). The stock leaves stomas (the line's TRD_STID, else the product's first row in the
     ''' branch). The answer is the bill number, or a text starting with Error.
     ''' </summary>
@@ -180,12 +180,6 @@ Partial Public Class DBService
                                 Run(Cn, "update stomas set st_qty = coalesce(st_qty, 0) - @q where st_id = @id", "q", Qty + Frq, "id", Stid)
                             End If
                             If Lcost = 0 Then Lcost = CDbl(If(Scalar(Cn, "select coalesce(st_nrt, 0) from stomas where st_id = @id", "id", Stid), 0.0))
-                        End If
-                        ' A transfer brings the stock into the branch it is made to.
-                        If Tfr AndAlso Run(Cn, "update stomas set st_qty = coalesce(st_qty, 0) + @q where st_id = (select st_id from stomas where st_cod = @pc and st_brcod = @to order by st_id limit 1)",
-                                "q", Qty + Frq, "pc", P("pm_cod"), "to", Party) = 0 Then
-                            Run(Cn, "insert into stomas (st_cod, st_pmid, st_brcod, st_brid, st_qty, st_un, st_nrt, st_srt, st_mrp, st_dt) select @pc, @pmid, br_cod, br_id, @q, @un, @nrt, @srt, @mrp, @dt from brmas where br_cod = @to",
-                                "pc", P("pm_cod"), "pmid", CLng(P("pm_id")), "q", Qty + Frq, "un", Pmun, "nrt", Lcost, "srt", Srate, "mrp", L.Num("TRD_MRP"), "dt", Bdt, "to", Party)
                         End If
                         Sl += 1
                         Run(Cn, "insert into " & Det & " (sd_shid, sd_brcod, sd_brid, sd_tc, sd_no, sd_dt, sd_slno, sd_pc, sd_pmid, sd_pn, sd_des, sd_typ, sd_stid, sd_qty, sd_frq, sd_un, sd_bun, sd_uom, " &
@@ -686,7 +680,7 @@ Partial Public Class DBService
 
     ''' <summary>
     ''' Cancels branch transfer sBillno (id DSalid) of branch sBrcod: it is flagged 'C', and its stock
-    ''' goes back to its stomas rows and out of the branch it was sent to. The answer is the message
+    ''' goes back to its stomas rows (the branch it was sent to holds it only through its GRN). The answer is the message
     ''' the screen shows.
     ''' </summary>
     Public Function fsCancelTFRBill(ByVal sCons As String, ByVal sBillno As String, ByVal sTyp As String, ByVal sBrcod As String, ByVal SUser As String, ByVal DSalid As Double, ByVal sBdt As String, ByVal acbase As String, ByVal wusr As String, ByVal wpwd As String) As String
@@ -699,8 +693,6 @@ Partial Public Class DBService
                     If Tobr Is Nothing Then Return "Transfer not found"
                     Run(Cn, "update stomas set st_qty = coalesce(st_qty, 0) + d.q from (select sd_stid, sum(coalesce(sd_qty, 0) + coalesce(sd_frq, 0)) as q from tfrdet " &
                         "where sd_shid = @id group by sd_stid) d where stomas.st_id = d.sd_stid", "id", Id)
-                    Run(Cn, "update stomas set st_qty = coalesce(st_qty, 0) - d.q from (select sd_pc, sum(coalesce(sd_qty, 0) + coalesce(sd_frq, 0)) as q from tfrdet " &
-                        "where sd_shid = @id group by sd_pc) d where stomas.st_id = (select min(s.st_id) from stomas s where s.st_cod = d.sd_pc and s.st_brcod = @to)", "id", Id, "to", Tobr)
                     Tr.Commit()
                 End Using
             End Using

@@ -1239,9 +1239,16 @@ Nxtd:
     End Function
 
     Private Sub ClearAll()
-
+        ' ClearFlex formats with Decpos, which a currency may have changed: it goes back to the default, as in Quotation.
+        Decpos = m_IDecpos
         TxtRemark.Text = ""
         TxtMob.Text = ""
+        ' A loyalty member's code, tier, types and points belong to that member's bill only.
+        TxtMob.Tag = ""
+        LtTier = 0
+        Lttyp = 0
+        LtCtyp = 0
+        lblPoints.Text = ""
         CmbRtyp.SelectedIndex = 0
         lblOffer.Text = ""
 
