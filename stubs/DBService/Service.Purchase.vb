@@ -929,7 +929,8 @@ Partial Public Class DBService
 
     ''' <summary>
     ''' Cancels the branch's GRN Grn (id Id): its stock batches give back what it brought in, its
-    ''' purchase voucher is removed from the ledger and it is marked cancelled (rh_flg 'C').
+    ''' purchase voucher is removed from the ledger and it is marked cancelled (rh_flg 'C') with the day
+    ''' and entry order of the cancel (rh_cdt, rh_centry), where the stock reports put it.
     ''' Returns the message shown.
     ''' </summary>
     Public Function fiCancelGrn(ByVal sc As String, ByVal Grn As String, ByVal BrCode As String, ByVal Dt As String, ByVal Id As Double) As String
@@ -941,7 +942,7 @@ Partial Public Class DBService
                 Run(Cn, "update stomas set st_qty = coalesce(st_qty, 0) - (d.rd_qty + d.rd_frq) * coalesce(nullif(d.rd_bun, 0), 1) from rctdet d " &
                     "where d.rd_rhid = @id and stomas.st_id = d.rd_stid", "id", CInt(Id))
                 Run(Cn, "delete from ledger where le_vtyp = '04' and le_vn = @vn", "vn", CDbl(Lvn))
-                Run(Cn, "update rcthead set rh_flg = 'C' where rh_id = @id", "id", CInt(Id))
+                Run(Cn, "update rcthead set rh_flg = 'C', rh_cdt = current_date, rh_centry = nextval('stock_entry') where rh_id = @id", "id", CInt(Id))
                 Tx.Commit()
             End Using
         End Using
