@@ -110,7 +110,7 @@ Partial Public Class DBService
                         Run(Cn, "update stomas set st_qty = coalesce(st_qty, 0) + d.q from (select sd_stid, sum(coalesce(sd_qty, 0) + coalesce(sd_frq, 0)) as q from saldet " &
                             "where sd_shid = @id group by sd_stid) d where stomas.st_id = d.sd_stid", "id", CLng(Old))
                         For Each T As String In {"delete from saldet where sd_shid = @id", "delete from saladdless where sa_shid = @id", "delete from saloffer where so_shid = @id",
-                                                 "delete from credit where cr_shid = @id and cr_brcod = @br", "delete from ledger where le_vtyp = '02' and le_rn = @no and le_bc = @br", "delete from salhead where sh_id = @id"}
+                                                 "delete from credit where cr_shid = @id and cr_brcod = @br", "delete from ledger where le_vtyp = '02' and le_rn = @no and le_bc = @br", "delete from points where p_billno = @no and p_brcod = @br and p_trn = 1", "delete from salhead where sh_id = @id"}
                             Run(Cn, T, "id", CLng(Old), "br", Brcod, "no", Billno)
                         Next
                     Else
@@ -211,6 +211,11 @@ Partial Public Class DBService
                         End If
                     Next
                     If Btyp = 0 Then SalesPost(Cn, B, Salid, Billno, Brcod, Brid, Bdt, Usr, Paydet, AddlessDet, Post)
+                    ' A bill whose mobile is an active loyalty member's, its type not frozen (as Billing finds it), earns the net times the points per currency unit (sy_cuspoint).
+                    If Btyp = 0 AndAlso B.Text("MobileNo") <> "" Then Run(Cn, "insert into points (p_lmcod, p_dt, p_billno, p_brcod, p_pointamt, p_trn) select lm_cod, @dt, @no, @br, @net * sy_cuspoint, 1 " &
+                        "from loyaltymas left join loyaltytype on lt_id = lm_ltyp cross join (select * from sysc limit 1) s where lm_mobile = @mob and coalesce(lm_inactive, 0) <> 1 " &
+                        "and coalesce(lt_freeze, 0) <> 1 and s.sy_cusloy = 1 and coalesce(s.sy_cuspoint, 0) <> 0 order by lm_cod limit 1",
+                        "dt", Bdt, "no", Billno, "br", Brcod, "net", B.Num("Netamt"), "mob", B.Text("MobileNo"))
                     Tr.Commit()
                     Return Billno
                 End Using
@@ -583,7 +588,7 @@ Partial Public Class DBService
     ''' Saves a sales return of CreditNote (Ts: a serialised ClassBilling; Orddet: its lines, rows of
     ''' TRD_* with TRD_SDID the bill line returned, its bill in Orderno), numbered by the branch's br_sretno: the
     ''' stock comes back into its stomas rows and the return is posted as a sales return voucher '07'
-    ''' (the products' return accounts debited, the party credited). The answer is the return's
+    ''' (the products' return accounts debited with the lines' value, the GST accounts the bill credited with their tax, the party credited). The answer is the return's
     ''' number, or a text starting with Error.
     ''' </summary>
     Public Function fsUpdateSalesreturn(ByRef Ts As String, ByVal sCons As String, ByVal DT As String, ByVal Refdt As String, ByVal Usr As String, ByVal Decpos As Integer, ByVal acpro As String, ByVal acebasepro As String, ByVal Orddet As String, ByVal wusr As String, ByVal wpwd As String) As String
@@ -618,6 +623,14 @@ Partial Public Class DBService
                         If Stid <> 0 Then Run(Cn, "update stomas set st_qty = coalesce(st_qty, 0) + @q where st_id = @id", "q", Q, "id", Stid)
                         If Not Post.ContainsKey(Acc) Then Post(Acc) = 0
                         Post(Acc) += V
+                        ' The line's GST comes back from the accounts a bill posts it to: the rate's GST accounts, else the product's sales account.
+                        For Each G As DataRow In Fill(Cn, "select g.ac, g.amt from sretdet d join promas p on p.pm_id = d.sd_pmid left join ptxmas t on t.tx_per = d.sd_stper " &
+                                "cross join lateral (values (coalesce(nullif(t.tx_sgstac, ''), p.pm_saaccod, ''), d.sd_sgstamt), (coalesce(nullif(t.tx_cgstac, ''), p.pm_saaccod, ''), d.sd_cgstamt), " &
+                                "(coalesce(nullif(t.tx_igstac, ''), p.pm_saaccod, ''), d.sd_igstamt)) g(ac, amt) where d.sd_shid = @id and d.sd_slno = @sl and g.amt <> 0", "", New Object() {"id", Shid, "sl", Sl}).Tables(0).Rows
+                            If Not Post.ContainsKey(CStr(G("ac"))) Then Post(CStr(G("ac"))) = 0
+                            Post(CStr(G("ac"))) += CDbl(G("amt"))
+                            Post(Acc) -= CDbl(G("amt"))
+                        Next
                     Next
                     Dim Vn As Double = CDbl(Scalar(Cn, "select coalesce(max(le_vn), 0) + 1 from ledger where le_vtyp = '07'"))
                     Dim Party As String = B.Text("Crcode")
@@ -642,13 +655,14 @@ Partial Public Class DBService
     ''' <summary>
     ''' A sales bill's lines with its head and what of each is left to return, its returns not cancelled
     ''' taken off (CreditNote's recall of a bill); a line with nothing left comes flagged '*' (SH_FLG), which
-    ''' the screen does not load.
+    ''' the screen does not load; the member and the points the bill earned (p_lmcod, p_pointamt).
     ''' </summary>
     Public Function fvGetrecallBillFORSRT(ByVal sc As String, ByVal sBillno As String, ByVal sBrcod As String) As DataSet
         Return GetDataSet(sc, "select h.sh_id, h.SH_CUCOD, h.SH_DISPER, h.SH_DT, case when coalesce(d.sd_qty, 0) + coalesce(d.sd_frq, 0) - r.q - r.f <= 0 then '*' else h.SH_FLG end as SH_FLG, " &
             "h.SH_RATETYP, d.sd_id, d.SD_PC, d.SD_PN, d.SD_TC, d.SD_QTY - r.q as SD_QTY, d.SD_FRQ - r.f as SD_FRQ, d.SD_BUN, d.SD_UN, d.SD_UOM, d.SD_SRT, d.SD_MRP, d.SD_AMT, d.SD_DISPER, d.SD_DISAMT, d.SD_STPER, " &
-            "d.SD_TAXAMT, d.SD_CESS, d.SD_CESS2, d.SD_CESSAMT, d.SD_LCOST, d.SD_STID, 0 as SD_promodisper, p.PM_BARCODE, h.sh_amt as p_billamt, '' as p_lmcod, 0 as p_lmid, " &
-            "0 as p_pointamt from salhead h join saldet d on d.sd_shid = h.sh_id left join promas p on p.pm_id = d.sd_pmid " &
+            "d.SD_TAXAMT, d.SD_CESS, d.SD_CESS2, d.SD_CESSAMT, d.SD_LCOST, d.SD_STID, 0 as SD_promodisper, p.PM_BARCODE, h.sh_amt as p_billamt, coalesce(pt.p_lmcod, '') as p_lmcod, 0 as p_lmid, " &
+            "coalesce(pt.p_pointamt, 0) as p_pointamt from salhead h join saldet d on d.sd_shid = h.sh_id left join promas p on p.pm_id = d.sd_pmid " &
+            "left join points pt on pt.p_billno = h.sh_no and pt.p_brcod = h.sh_brcod and pt.p_trn = 1 " &
             "cross join lateral (select coalesce(sum(x.sd_qty), 0) as q, coalesce(sum(x.sd_frq), 0) as f from sretdet x where x.sd_salsdid = d.sd_id " &
             "and not exists (select 1 from srethead y where y.sh_id = x.sd_shid and y.sh_flg = 'C')) r " &
             "where h.sh_no = @no and h.sh_brcod = @br and coalesce(h.sh_flg, '') <> 'C' order by d.sd_slno", "no", Trim(sBillno), "br", Trim(sBrcod))
