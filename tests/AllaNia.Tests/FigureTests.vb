@@ -57,11 +57,13 @@ Public Class FigureTests
     End Sub
 
     <Fact>
-    Public Sub A_transfer_of_two_lines_to_a_branch_made_in_Branch_Master_moves_the_stock_there()
+    Public Sub A_transfer_of_two_lines_to_a_branch_made_in_Branch_Master_arrives_there_once_through_its_GRN()
         Ui.Run(Sub()
                    Dim m = Admin()
                    Product("F48T1", 10, 50)
                    Product("F48T2", 4, 50)
+                   Account("F48PUR", "F48 PURCHASE", "PU")
+                   Exec("update promas set pm_puaccod = 'F48PUR' where pm_cod in ('F48T1', 'F48T2')")
                    Dim f = OpenFrom(Of Brmas)(m.Branch_Master)
                    Assert.False(TypeIn(f.txtcode, "F48B"))
                    f.txtname.Text = "F48 BRANCH"
@@ -78,8 +80,24 @@ Public Class FigureTests
                    Save(b.BtnPrint)
                    Assert.Equal(a - 5, Stock("F48T1"))
                    Assert.Equal(c - 5, Stock("F48T2"))
-                   Assert.Equal(a2 + 5, Stock("F48T1", "F48B"))
+                   ' The receiving branch takes the transfer in by its GRN's Import, once (issue 54).
+                   Assert.Equal(a2, Stock("F48T1", "F48B"))
+                   Dim no = Scalar("select max(sh_no) from tfrhead where sh_cucod = 'F48B' and sh_id = (select max(sd_shid) from tfrdet where sd_pc = 'F48T2')")
+                   Dim g = OpenFrom(Of Purchase)(m.GRNEntryToolStripMenuItem)
+                   Assert.False(TypeIn(g.txtBranch, "F48B"))
+                   g.CmdImport.PerformClick()
+                   Dim pend = CType(g.DgvPend.DataSource, DataTable)
+                   ClickCell(g.DgvPend, pend.Rows.IndexOf(pend.Select("BillNo = '" & no & "'").Single()), 2, twice:=True)
+                   Ui.AnswerYes = True
+                   Try
+                       g.BtnUpdate.PerformClick()
+                   Finally
+                       Ui.AnswerYes = False
+                   End Try
+                   Assert.Equal(a2 + 4, Stock("F48T1", "F48B"))
                    Assert.Equal(c2 + 5, Stock("F48T2", "F48B"))
+                   g.CmdImport.PerformClick()
+                   Assert.Empty(CType(g.DgvPend.DataSource, DataTable).Select("BillNo = '" & no & "'"))
                    Close()
                End Sub)
     End Sub
