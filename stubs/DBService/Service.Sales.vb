@@ -629,7 +629,7 @@ Partial Public Class DBService
                                 "(coalesce(nullif(t.tx_igstac, ''), p.pm_saaccod, ''), d.sd_igstamt)) g(ac, amt) where d.sd_shid = @id and d.sd_slno = @sl and g.amt <> 0", "", New Object() {"id", Shid, "sl", Sl}).Tables(0).Rows
                             If Not Post.ContainsKey(CStr(G("ac"))) Then Post(CStr(G("ac"))) = 0
                             Post(CStr(G("ac"))) += CDbl(G("amt"))
-                            Post(Acc) -= CDbl(G("amt"))
+                            Post(Acc) = Math.Round(Post(Acc) - CDbl(G("amt")), Math.Max(Decpos, 0))
                         Next
                     Next
                     Dim Vn As Double = CDbl(Scalar(Cn, "select coalesce(max(le_vn), 0) + 1 from ledger where le_vtyp = '07'"))
