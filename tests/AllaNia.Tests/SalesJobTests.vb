@@ -235,7 +235,7 @@ Public Class SalesJobTests
                    End Try
                    Assert.Equal("Transfer Cancelled", Ui.LastMessage())
                    Assert.Equal(before, Stock("S2TC"))
-                   Assert.Equal("0", Screens.Scalar("select sum(st_qty) from stomas where st_cod = 'S2TC' and st_brcod = 'S2B'"))
+                   Assert.Equal("0", Screens.Scalar("select coalesce(sum(st_qty), 0) from stomas where st_cod = 'S2TC' and st_brcod = 'S2B'"))
                    Close()
                End Sub)
     End Sub
