@@ -28,7 +28,6 @@ Partial Public Class POSNEW
             Dt2.Columns.Add(New DataColumn("ST_ID", GetType(String)))
             Dt2.Columns.Add(New DataColumn("ST_BARCODE", GetType(String)))
             Dt2.Columns.Add(New DataColumn("ST_DT", GetType(String)))
-            DgStock.DataSource = Dt2
 
 
             Dim Stk As Double
@@ -54,6 +53,9 @@ Partial Public Class POSNEW
                    RnullS(Dr("ST_BARCODE")), Format(Rnulld(Dr("ST_DT")), "dd/MM/yyyy"))
 
             Next
+            ' Bound once its rows are in: Mono leaves a grid filled after binding without a current
+            ' row, which F12 and a double-click read.
+            DgStock.DataSource = Dt2
             LblStock.Text = TransformN(Tstock, 8, 0, True)
             LblStock.Tag = TUstock
 
