@@ -98,6 +98,9 @@ Public Class LoyaltyType
 
     Private Sub TxtCode_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtCode.Validating
         If ActiveControl Is Cmdexit Then Exit Sub
+        ' The type shown is loaded already (the number's GotFocus clears the form): Mono validates
+        ' this box again when a line's edit ends, and loading it anew threw the edit away.
+        If Editing Then Exit Sub
         ' A blank number is a new type.
         If Val(TxtCode.Text) = 0 Then
             Editing = False
