@@ -688,15 +688,16 @@ Nextrec:
         ' The total follows each line as it is entered: Mono's grid raises no RowValidating.
         Call Calc_Total()
         ' Enter commits the edit and moves down. Tab followed by Up therefore moves one cell right
-        ' on the same row.
+        ' on the same row. After a code the line's amount is next: the Enter that commits a code
+        ' picked from the search does not move down, so the amount cell is made current once the
+        ' Enter is done.
         If e.ColumnIndex >= 2 And e.ColumnIndex < LastCol Then
             SendKeys.Send("{TAB}")
             SendKeys.Send("{UP}")
         ElseIf e.ColumnIndex = LastCol Then
             SendKeys.Send("{home}")
         ElseIf e.ColumnIndex = 1 Then
-            SendKeys.Send("{Up}")
-            SendKeys.Send("{RIGHT}")
+            BeginInvoke(New MethodInvoker(Sub() DgvVehicle.CurrentCell = DgvVehicle.Item(3, e.RowIndex)))
         End If
     End Sub
 

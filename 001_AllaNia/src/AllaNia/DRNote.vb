@@ -688,7 +688,8 @@ NxRec:
         Calc_Total()
         ' Ending an edit with Enter has already moved the grid down a row. Up brings the cursor
         ' back so entry goes across the line; the last column goes Home instead to start the next
-        ' line.
+        ' line. After a code the line's amount is next: the Enter that commits a code picked from
+        ' the search does not move down, so the amount cell is made current once the Enter is done.
         If e.ColumnIndex >= 2 And e.ColumnIndex < LastCol Then
             SendKeys.Send("{TAB}")
             SendKeys.Send("{UP}")
@@ -696,8 +697,7 @@ NxRec:
         ElseIf e.ColumnIndex = LastCol Then
             SendKeys.Send("{home}")
         ElseIf e.ColumnIndex = 1 Then
-            SendKeys.Send("{Up}")
-            SendKeys.Send("{RIGHT}")
+            BeginInvoke(New MethodInvoker(Sub() DgvVehicle.CurrentCell = DgvVehicle.Item(3, e.RowIndex)))
         End If
     End Sub
     ''' <summary>Typing into the blank last row gives the grid the next blank row, which Enter moves down to.</summary>
