@@ -1,0 +1,128 @@
+Imports allaNia
+
+''' <summary>Screens that ended or locked the program, and entry that landed on the wrong line (issue 53),
+''' each run as a user does it. Codes start with X53.</summary>
+Public Class ScreenLockTests
+    ''' <summary>Picks the first row of the next search list to show, with Enter on the list.</summary>
+    Private Shared Sub PickWhenShown()
+        Dim pick As New System.Windows.Forms.Timer With {.Interval = 200}
+        AddHandler pick.Tick, Sub()
+                                  Dim s = Ui.Open(Of Search_FrmNew)()
+                                  If s Is Nothing OrElse Not s.Visible OrElse s.DgvSearch.RowCount = 0 Then Return
+                                  pick.Stop()
+                                  Dim v = s.GridControl1.Controls.OfType(Of DataGridView)().First()
+                                  v.Focus()
+                                  Key(v, Keys.Enter)
+                              End Sub
+        pick.Start()
+    End Sub
+
+    <Fact>
+    Public Sub POS_takes_a_batch_with_F12_from_the_second_product_s_batch_list()
+        Ui.Run(Sub()
+                   Dim m = T2.Admin()
+                   T2.Account("X53SALES", "X53 SALES ACCOUNT", "SA")
+                   For Each p In {"X53PA", "X53PB"}
+                       If Scalar("select count(*) from promas where pm_cod = '" & p & "'") = "0" Then
+                           Exec("insert into promas (pm_cod, pm_nm, pm_un, pm_srt, pm_mrp, pm_saaccod) values ('" & p & "', 'ITEM " & p & "', 1, 10, 10, 'X53SALES')",
+                                "insert into stomas (st_cod, st_pmid, st_brcod, st_qty, st_nrt, st_srt, st_mrp, st_dt) select pm_cod, pm_id, 'HO', 50, 5, r, r, now() from promas, (values (10), (12)) v(r) where pm_cod = '" & p & "'")
+                       End If
+                   Next
+                   Dim f = OpenFrom(Of POSNEW)(m.POSBillingToolStripMenuItem)
+                   Dim total = 0.0
+                   For Each p In {"X53PA", "X53PB"}
+                       TypeIn(f.TxtPc, p)
+                       Assert.True(f.FraStock.Visible)
+                       total += Val(f.DgStock.CurrentRow.Cells("ST_SRT").Value)
+                       Key(f.DgStock, Keys.F12)
+                       Assert.False(f.FraStock.Visible)
+                   Next
+                   Assert.Equal(total, Val(f.Lblnet.Text))
+                   Ui.CloseModalForms = True
+                   Try
+                       CloseAll()
+                   Finally
+                       Ui.CloseModalForms = False
+                   End Try
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub F3_in_GRN_Entry_s_order_number_lists_the_supplier_s_open_orders_and_a_pick_loads_one()
+        Ui.Run(Sub()
+                   Dim m = T2.Admin()
+                   Exec("insert into promas (pm_cod, pm_nm, pm_un) select 'X53PO', 'ITEM X53PO', 1 where not exists (select 1 from promas where pm_cod = 'X53PO')",
+                        "insert into lpohead (bi_vno, bi_brcod, bi_dt, bi_sucod, bi_flg, bi_no) select coalesce(max(bi_vno), 0) + 1, 'HO', now(), 'S001', 'A', (coalesce(max(bi_vno), 0) + 1)::text from lpohead",
+                        "insert into lpodet (bi_vno, bi_sno, bi_pmcod, bi_qty, bi_frq, bi_rt, bi_rqty) select max(bi_vno), 1, 'X53PO', 6, 0, 4, 0 from lpohead")
+                   Dim no = Scalar("select bi_no from lpohead where bi_sucod = 'S001' order by bi_vno desc limit 1")
+                   Dim f = OpenFrom(Of Purchase)(m.GRNEntryToolStripMenuItem)
+                   TypeIn(f.txtSupCode, "S001")
+                   f.TxtOrdno.Select()
+                   Key(f.TxtOrdno, Keys.F3)
+                   Dim r = f.DgvOrd.Rows.Cast(Of DataGridViewRow)().First(Function(x) Trim(RnullS(x.Cells("OrderNo").Value)) = no)
+                   ClickCell(f.DgvOrd, r.Index, 0, twice:=True)
+                   Assert.True(f.FraAc.Enabled)
+                   Assert.Equal(no, f.TxtOrdno.Text.Trim())
+                   ' Leaving the box for the LPO panel loads the order's lines.
+                   Click(f.BtnReorder)
+                   Assert.Equal("X53PO", Trim(RnullS(f.DgvLpo1.Rows(0).Cells("Code").Value)))
+                   CloseAll()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub A_reopened_loyalty_type_keeps_a_changed_percent_and_a_line_added()
+        Ui.Run(Sub()
+                   Dim m = T2.Admin()
+                   Try
+                       Dim f = OpenFrom(Of LoyaltyType)(m.LoyaltyTypesToolStripMenuItem)
+                       TypeIn(f.TxtCode, "")
+                       TypeIn(f.Txtname, "X53 TYPE")
+                       TypeCell(f.DgvDet, 0, "LD_GPCOD", "X53G1")
+                       TypeCell(f.DgvDet, 0, "LD_PER", "10")
+                       Click(f.CmdSave)
+                       Dim id = Scalar("select max(lt_id) from loyaltytype where lt_nm = 'X53 TYPE'")
+                       TypeIn(f.TxtCode, id)
+                       TypeCell(f.DgvDet, 0, "LD_PER", "15")
+                       TypeCell(f.DgvDet, 1, "LD_GPCOD", "X53G2")
+                       TypeCell(f.DgvDet, 1, "LD_PER", "7")
+                       Key(f.DgvDet, Keys.Tab)
+                       Click(f.CmdSave)
+                       TypeIn(f.TxtCode, id)
+                       Assert.Equal(15.0, Val(f.DgvDet.Rows(0).Cells("LD_PER").Value))
+                       Assert.Equal("X53G2", Trim(RnullS(f.DgvDet.Rows(1).Cells("LD_GPCOD").Value)))
+                       Assert.Equal(7.0, Val(f.DgvDet.Rows(1).Cells("LD_PER").Value))
+                   Finally
+                       CloseAll()
+                   End Try
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub A_debit_note_s_code_picked_through_the_search_on_line_2_takes_its_amount_on_line_2()
+        Ui.Run(Sub()
+                   Dim m = T2.Admin()
+                   T2.Account("X53PU", "X53 PURCHASES", "PU")
+                   T2.Account("X53PV", "X53 ZEBRA PURCHASES", "PU")
+                   Dim f = OpenFrom(Of DRNote)(m.DrNote)
+                   f.TxtVou.Select()
+                   Leave(f.TxtVou)
+                   TypeIn(f.txtcode, "S001")
+                   TypeIn(f.txtBc, "HO")
+                   Dim g = f.DgvVehicle
+                   GridTyping.Type(g, 0, "le_cod", "X53PU")
+                   GridTyping.Type(g, 0, "le_amt", "65")
+                   ' Line 2: a part of the name, Enter, and the account picked from the search list.
+                   PickWhenShown()
+                   GridTyping.Type(g, 1, "le_cod", "X53 ZEB")
+                   Ui.Until(Function() Ui.Open(Of Search_FrmNew)() Is Nothing, 20)
+                   ' The program's own Enter after the pick is lost without a window manager: the user presses it.
+                   If g.IsCurrentCellInEditMode Then Key(g.EditingControl, Keys.Enter)
+                   Application.DoEvents()
+                   Assert.Equal("X53PV", Trim(RnullS(g.Rows(1).Cells("le_cod").Value)))
+                   Assert.Equal(1, g.CurrentCell.RowIndex)
+                   Assert.Equal("le_amt", g.Columns(g.CurrentCell.ColumnIndex).Name)
+                   CloseAll()
+               End Sub)
+    End Sub
+End Class
