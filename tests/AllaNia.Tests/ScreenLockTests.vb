@@ -29,15 +29,15 @@ Public Class ScreenLockTests
                        End If
                    Next
                    Dim f = OpenFrom(Of POSNEW)(m.POSBillingToolStripMenuItem)
-                   Dim total = 0.0
-                   For Each p In {"X53PA", "X53PB"}
-                       TypeIn(f.TxtPc, p)
-                       Assert.True(f.FraStock.Visible)
-                       total += Val(f.DgStock.CurrentRow.Cells("ST_SRT").Value)
-                       Key(f.DgStock, Keys.F12)
-                       Assert.False(f.FraStock.Visible)
-                   Next
-                   Assert.Equal(total, Val(f.Lblnet.Text))
+                   ' The first product's batch is double-clicked in its list, the second's taken with F12.
+                   TypeIn(f.TxtPc, "X53PA")
+                   ClickCell(f.DgStock, 1, 0, twice:=True)
+                   Assert.False(f.FraStock.Visible)
+                   TypeIn(f.TxtPc, "X53PB")
+                   Assert.True(f.FraStock.Visible)
+                   Key(f.DgStock, Keys.F12)
+                   Assert.False(f.FraStock.Visible)
+                   Assert.Equal(22.0, Val(f.Lblnet.Text))
                    Ui.CloseModalForms = True
                    Try
                        CloseAll()
