@@ -487,12 +487,12 @@ create table cusorddet (
 );
 
 -- GRN Entry's pending-order list (F3 in Order No.) reads the purchase orders as reordhead and
--- REORDDET: the approved orders (RH_NO, the number fvGetTLPO loads) of lpohead, and their lines,
--- ordered (packs and free, as the stand-in counts an open order) and received by GRNs.
+-- REORDDET: the approved orders (RH_NO, the number fvGetTLPO loads) of lpohead, and their lines'
+-- quantities ordered and received by GRNs (RO_QTY and RO_RQTY as fvGetTLPO names them).
 create view reordhead as
     select bi_vno as rh_id, bi_no as rh_no, bi_dt as rh_dt, bi_sucod as rh_sucod, bi_brcod as rh_brcod
     from lpohead where bi_flg = 'A';
 
 create view reorddet as
-    select bi_vno as ro_rhid, coalesce(bi_qty, 0) + coalesce(bi_frq, 0) as ro_qty, bi_rqty as ro_rqty
+    select bi_vno as ro_rhid, bi_qty as ro_qty, bi_rqty as ro_rqty
     from lpodet;
