@@ -697,7 +697,9 @@ NxRec:
         ElseIf e.ColumnIndex = LastCol Then
             SendKeys.Send("{home}")
         ElseIf e.ColumnIndex = 1 Then
-            BeginInvoke(New MethodInvoker(Sub() DgvVehicle.CurrentCell = DgvVehicle.Item(3, e.RowIndex)))
+            BeginInvoke(New MethodInvoker(Sub()
+                                              If ActiveControl Is DgvVehicle AndAlso e.RowIndex < DgvVehicle.RowCount Then DgvVehicle.CurrentCell = DgvVehicle.Item(3, e.RowIndex)
+                                          End Sub))
         End If
     End Sub
     ''' <summary>Typing into the blank last row gives the grid the next blank row, which Enter moves down to.</summary>
