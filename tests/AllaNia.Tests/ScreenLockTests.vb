@@ -125,4 +125,34 @@ Public Class ScreenLockTests
                    CloseAll()
                End Sub)
     End Sub
+
+    ''' <summary>Branch Transfer's party box: a branch picked from its search becomes the branch's account, and
+    ''' leaving the box again keeps it (Mono checked it once more as a branch code and the search came back without end).</summary>
+    <Fact>
+    Public Sub A_branch_picked_in_Branch_Transfer_s_search_is_kept_when_the_party_box_is_left_again()
+        Ui.Run(Sub()
+                   Dim m = T2.Admin()
+                   If Scalar("select count(*) from brmas where br_cod = 'X53B'") = "0" Then
+                       Dim bm = OpenFrom(Of Brmas)(m.Branch_Master)
+                       Assert.False(TypeIn(bm.txtcode, "X53B"))
+                       bm.txtname.Text = "AAA X53 BRANCH"
+                       bm.txtprefx.Text = "X"
+                       Assert.False(TypeIn(bm.TxtBunit, "1"))
+                       Click(bm.Btnsave)
+                       bm.Close()
+                   End If
+                   Dim ac = Scalar("select br_accod from brmas where br_cod = 'X53B'")
+                   Dim b = OpenFrom(Of Billing)(m.BranchTransfer)
+                   b.TxtRc.Text = "R01"
+                   PickWhenShown()
+                   TypeIn(b.TxtCrCode, "AAA X53")
+                   Ui.Until(Function() Ui.Open(Of Search_FrmNew)() Is Nothing, 20)
+                   Leave(b.TxtCrCode)
+                   Assert.Equal(ac, Trim(b.TxtCrCode.Text))
+                   Assert.False(Leave(b.TxtCrCode))
+                   Assert.Null(Ui.Open(Of Search_FrmNew)())
+                   Assert.Equal(ac, Trim(b.TxtCrCode.Text))
+                   CloseAll()
+               End Sub)
+    End Sub
 End Class

@@ -31,6 +31,8 @@ Partial Public Class Billing
 
 #Region "Customer Credit Code"
 
+    ''' <summary>The account of the branch the party box's last branch code was turned into.</summary>
+    Private TfrAccod As String = ""
     Private Sub TxtCrCode_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtCrCode.Validating
         Dim Res As Double
         ' Leaving the field for these controls skips validation, so the user can cancel or switch
@@ -46,7 +48,9 @@ Partial Public Class Billing
         Dim Od As New DataSet
         ' Transfer bills take a branch code. It must differ from this branch and is replaced by
         ' that branch's account code.
-        If CmbBtyp.SelectedIndex = 1 Then
+        ' The account a branch code was turned into is not looked up as a branch again: Mono checks the box
+        ' once more when the form is activated after the branch search, and on each later leave.
+        If CmbBtyp.SelectedIndex = 1 And (Trim(TxtCrCode.Text) <> TfrAccod Or TfrAccod = "") Then
             If Trim(TxtCrCode.Text) = Trim(txtBranch.Text) Then e.Cancel = True : Exit Sub
             BRdataFn.GetBrmas(TxtCrCode.Text, BRdata, DbService1)
             If BRdata.BrExists = False Then
@@ -59,6 +63,7 @@ Partial Public Class Billing
                 e.Cancel = True : Exit Sub
             End If
             TxtCrCode.Text = BRdata.BrAcCode
+            TfrAccod = Trim(BRdata.BrAcCode)
             ' Reloads this branch, because the lookup above overwrote BRdata with the target
             ' branch. Later checks read Brcashier from it.
             BRdataFn.GetBrmas(Trim(txtBranch.Text), BRdata, DbService1)
