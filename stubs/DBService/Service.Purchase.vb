@@ -1245,10 +1245,16 @@ Partial Public Class DBService
         Using Cn As NpgsqlConnection = Connect(sConnStr)
             Return Fill(Cn, "select b.br_nm as ""Branch"", i.sh_id as ""SH_ID"", i.sh_no as ""BillNo"", i.sh_dt as ""Date"", i.sh_amt as ""Amount"", i.sh_brcod as ""Br_Cod"", i.typ as ""Type"" " &
             "from (" & BranchBills & ") i left join brmas b on b.br_cod = i.sh_brcod " &
-            "where not exists (select 1 from trcthead r where r.trh_importid = i.sh_id and r.trh_importtype = i.typ) " &
-            "and not exists (select 1 from rcthead r where r.rh_importid = i.sh_id and r.rh_importtype = i.typ and r.rh_flg <> 'C') order by i.sh_dt, i.sh_id",
+            "where " & NotImported("i.sh_id", "i.typ") & " order by i.sh_dt, i.sh_id",
             "SH_ID Br_Cod", New Object() {"ac", Trim(BrAcCode)})
         End Using
+    End Function
+
+    ' SQL: the bill or transfer Id of type Typ (1 a sales bill, 2 a branch transfer) has been imported by no GRN entry
+    ' (trcthead) nor by a posted GRN that is not cancelled (rcthead).
+    Private Shared Function NotImported(ByVal Id As String, ByVal Typ As String) As String
+        Return "not exists (select 1 from trcthead r where r.trh_importid = " & Id & " and r.trh_importtype = " & Typ & ") " &
+            "and not exists (select 1 from rcthead r where r.rh_importid = " & Id & " and r.rh_importtype = " & Typ & " and r.rh_flg <> 'C')"
     End Function
 
     Private Const BranchBillLine As String = "sd_shid, sd_slno, sd_pmid, sd_pc, sd_qty, sd_frq, sd_bun, sd_un, sd_uom, sd_bn, sd_exp, sd_srt, sd_mrp, sd_amt, sd_disper, sd_disamt, sd_stper, sd_taxamt, sd_cess, sd_cess2"
@@ -1279,9 +1285,8 @@ Partial Public Class DBService
 
     ' The packs of product @pc sent to branch @br on branch transfers (tfrhead, not cancelled) that no
     ' GRN entry or posted GRN there has taken in yet (goods in transit).
-    Private Const InTransit As String = "coalesce((select sum(coalesce(d.sd_qty, 0) + coalesce(d.sd_frq, 0)) from tfrdet d join tfrhead h on h.sh_id = d.sd_shid " &
-        "where d.sd_pc = @pc and h.sh_cucod = @br and coalesce(h.sh_flg, '') <> 'C' and not exists (select 1 from trcthead r where r.trh_importid = h.sh_id and r.trh_importtype = 2) " &
-        "and not exists (select 1 from rcthead r where r.rh_importid = h.sh_id and r.rh_importtype = 2 and r.rh_flg <> 'C')), 0) " &
+    Private Shared ReadOnly InTransit As String = "coalesce((select sum(coalesce(d.sd_qty, 0) + coalesce(d.sd_frq, 0)) from tfrdet d join tfrhead h on h.sh_id = d.sd_shid " &
+        "where d.sd_pc = @pc and h.sh_cucod = @br and coalesce(h.sh_flg, '') <> 'C' and " & NotImported("h.sh_id", "2") & "), 0) " &
         "/ coalesce((select nullif(pm_un, 0) from promas where pm_cod = @pc), 1)"
 
     ''' <summary>Indent's goods in transit of product pmcod to branch BRCOD (git), one row.</summary>

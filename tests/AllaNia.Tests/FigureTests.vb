@@ -18,7 +18,7 @@ Public Class FigureTests
     End Function
 
     ''' <summary>Saves the screen with its save button, any window it opens closed.</summary>
-    Private Shared Sub Save(b As Button)
+    Friend Shared Sub Save(b As Button)
         Ui.CloseModalForms = True
         Try
             b.PerformClick()
@@ -36,7 +36,7 @@ Public Class FigureTests
     End Function
 
     ''' <summary>The next bill of Billing's screen b: salesman R01, the party and the lines typed in.</summary>
-    Private Shared Function Bill(b As Billing, party As String, ParamArray lines() As Object) As Billing
+    Friend Shared Function Bill(b As Billing, party As String, ParamArray lines() As Object) As Billing
         b.TxtRc.Text = "R01"
         Assert.False(TypeIn(b.TxtCrCode, party))
         For i = 0 To lines.Length - 1 Step 2
@@ -47,7 +47,7 @@ Public Class FigureTests
         Return b
     End Function
 
-    Private Shared Sub Close()
+    Friend Shared Sub Close()
         Ui.CloseModalForms = True
         Try
             CloseAll()

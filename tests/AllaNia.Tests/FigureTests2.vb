@@ -19,26 +19,10 @@ Public Class FigureTests2
             "update sysc set sy_cusloy = 1, sy_cuspoint = 1, sy_samedayredeem = 1")
     End Sub
 
-    ''' <summary>Presses the save button b, any window it opens closed.</summary>
-    Private Shared Sub Save(b As Button)
-        Ui.CloseModalForms = True
-        Try
-            b.PerformClick()
-        Finally
-            Ui.CloseModalForms = False
-        End Try
-    End Sub
-
-    ''' <summary>The next bill in Billing's window b: the mobile (when given), salesman R01, the party and the lines (code, qty) typed in, then saved.</summary>
+    ''' <summary>The next bill in Billing's window b: the mobile (when given), then as FigureTests.Bill types it.</summary>
     Private Shared Sub Bill(b As Billing, mobile As String, party As String, ParamArray lines() As Object)
         If mobile <> "" Then TypeIn(b.TxtMob, mobile)
-        b.TxtRc.Text = "R01"
-        Assert.False(TypeIn(b.TxtCrCode, party))
-        For i = 0 To lines.Length - 1 Step 2
-            Cell(b.KtFlex1, i \ 2 + 1, 1, CStr(lines(i)))
-            Cell(b.KtFlex1, i \ 2 + 1, 3, CStr(lines(i + 1)))
-        Next
-        b.ChkPrint.Checked = False
+        FigureTests.Bill(b, party, lines)
     End Sub
 
     Private Shared Function Billing(m As Mainform) As Billing
@@ -51,15 +35,6 @@ Public Class FigureTests2
         Return Scalar("select h.sh_no from salhead h join saldet d on d.sd_shid = h.sh_id where d.sd_pc = '" & code & "' order by h.sh_id desc")
     End Function
 
-    Private Shared Sub Close()
-        Ui.CloseModalForms = True
-        Try
-            CloseAll()
-        Finally
-            Ui.CloseModalForms = False
-        End Try
-    End Sub
-
     <Fact>
     Public Sub A_taxed_bill_keeps_its_paise_and_a_bill_after_a_members_takes_no_discount()
         Ui.Run(Sub()
@@ -71,13 +46,13 @@ Public Class FigureTests2
                        Dim b = Billing(m)
                        Bill(b, "9000000541", "CASH", "F54A", 1)
                        Assert.Equal(2.1, Val(b.KtFlex1.TextMatrix(1, 13)))
-                       Save(b.BtnPrint)
+                       FigureTests.Save(b.BtnPrint)
                        Bill(b, "", "CASH", "F54A", 1)
                        Assert.Equal(0.0, Val(b.KtFlex1.TextMatrix(1, 13)))
                        Assert.Equal(44.1, Val(b.LblNet.Text))
                    Finally
                        Exec("update sysc set sy_cusloy = " & was(0) & ", sy_cuspoint = " & was(1) & ", sy_samedayredeem = " & was(2))
-                       Close()
+                       FigureTests.Close()
                    End Try
                End Sub)
     End Sub
@@ -89,7 +64,7 @@ Public Class FigureTests2
                    Product("F54C", 10, 0, 30)
                    Dim b = Billing(m)
                    Bill(b, "", "C001", "F54C", 3)
-                   Save(b.BtnPrint)
+                   FigureTests.Save(b.BtnPrint)
                    Dim no = LastBill("F54C")
                    Dim c = OpenFrom(Of Billcancel)(m.BillCancelToolStripMenuItem)
                    Assert.False(TypeIn(c.TxtBillno, no))
@@ -105,7 +80,7 @@ Public Class FigureTests2
                    f.DtPto.Value = m_Date
                    f.BtnOk.PerformClick()
                    Assert.Empty(CType(GridSource(f), DataTable).Select("BillNo = '" & no & "'"))
-                   Close()
+                   FigureTests.Close()
                End Sub)
     End Sub
 
@@ -136,7 +111,7 @@ Public Class FigureTests2
                        p.TxtCashPaid2.Text = Trim(p.Lblnet.Text)
                        Answer(name)
                        p.BtnCashOk2.PerformClick()
-                       Close()
+                       FigureTests.Close()
                    Next
                    Dim f = OpenFrom(Of RepwiseCusSales)(m.Repprosale)
                    f.DtpFr.Value = m_Date
@@ -145,7 +120,7 @@ Public Class FigureTests2
                    Dim r = f.DgvRpt.Rows.Cast(Of DataGridViewRow)().Select(Function(x) Convert.ToString(x.Cells(0).Value)).ToList()
                    Assert.Contains("Party:F54 WALKIN ANU", r)
                    Assert.Contains("Party:F54 WALKIN BALU", r)
-                   Close()
+                   FigureTests.Close()
                End Sub)
     End Sub
 
@@ -159,19 +134,19 @@ Public Class FigureTests2
                    Exec("insert into ptxmas (tx_per, tx_nm, tx_cgstac, tx_sgstac) values (28, 'GST 28', 'F54CGST', 'F54SGST') on conflict (tx_per) do update set tx_cgstac = 'F54CGST', tx_sgstac = 'F54SGST'")
                    Dim b = Billing(m)
                    Bill(b, "", "C001", "F54T", 2)
-                   Save(b.BtnPrint)
+                   FigureTests.Save(b.BtnPrint)
                    Dim c = OpenFrom(Of CreditNote)(m.SalesReturnToolStripMenuItem)
                    TypeIn(c.TxtCrCode, "C001")
                    c.txtorderno.Text = LastBill("F54T")
                    c.BtnSrt.PerformClick()
                    c.TxtRc.Text = "R01"
                    Cell(c.KtFlex1, 1, 3, "2")
-                   Save(c.BtnPrint)
+                   FigureTests.Save(c.BtnPrint)
                    For Each ac In {"F54CGST", "F54SGST"}
                        Assert.True(Val(Scalar("select sum(le_amt) from ledger where le_tc = '2' and le_cod = '" & ac & "'")) > 0)
                        Assert.Equal(0.0, Val(Scalar("select round(sum(case when le_tc = '2' then le_amt else -le_amt end)::numeric, 2) from ledger where le_cod = '" & ac & "'")))
                    Next
-                   Close()
+                   FigureTests.Close()
                End Sub)
     End Sub
 
@@ -199,7 +174,7 @@ Public Class FigureTests2
                    g.Close()
                    Dim b = Billing(m)
                    Bill(b, "", "C001", "F54L", 1)
-                   Save(b.BtnPrint)
+                   FigureTests.Save(b.BtnPrint)
                    Dim f = OpenFrom(Of GRNCancel)(m.GrnCancel)
                    f.txtBranch.Text = "HO"
                    TypeIn(f.TxtGrn, grn)
@@ -218,7 +193,7 @@ Public Class FigureTests2
                    Ui.Until(Function() l.DgvLed.DataSource IsNot Nothing)
                    Dim t = CType(l.DgvLed.DataSource, DataTable)
                    Assert.Equal({"Opening Stock|0", "GRN|10", "Sales|9", "GRN Cancel|-1"}, t.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r("Particulars")) & "|" & CDbl(r("Balance"))).ToArray())
-                   Close()
+                   FigureTests.Close()
                End Sub)
     End Sub
 
@@ -233,7 +208,7 @@ Public Class FigureTests2
                        Dim b = Billing(m)
                        Bill(b, "9000000541", "CASH", "F54P", 1)
                        Assert.Equal(19.0, Val(b.LblNet.Text))
-                       Save(b.BtnPrint)
+                       FigureTests.Save(b.BtnPrint)
                        Dim f = OpenFrom(Of Redeem)(m.RedeemPointToolStripMenuItem)
                        Assert.False(TypeIn(f.TxtMobile, "9000000541"))
                        Dim bal = Val(f.LblBalance.Text)
@@ -246,7 +221,7 @@ Public Class FigureTests2
                        Assert.Equal(bal - 19, Val(f.LblBalance.Text))
                    Finally
                        Exec("update sysc set sy_cusloy = " & was(0) & ", sy_cuspoint = " & was(1) & ", sy_samedayredeem = " & was(2))
-                       Close()
+                       FigureTests.Close()
                    End Try
                End Sub)
     End Sub
