@@ -23,7 +23,11 @@ rc=0
 # The runner goes beside the tests, so that Application.StartupPath is the folder with the program's files.
 vb=tests/AllaNia.Tests/bin/Debug/net48
 cp "$pkgs"/xunit.runner.console/2.9.3/tools/net48/* "$vb/"
-xvfb-run -a -s "-screen 0 1280x1024x24" mono "$vb/xunit.console.exe" "$vb/AllaNia.Tests.dll" -noappdomain -xml "$out/vb.xml" || rc=1
+# Mono 6.8 can fault in its timer thread as it shuts down, after the results are written, and exit
+# with 1: then the results decide.
+xvfb-run -a -s "-screen 0 1280x1024x24" mono "$vb/xunit.console.exe" "$vb/AllaNia.Tests.dll" -noappdomain -xml "$out/vb.xml" || {
+  a=$(grep -o '<assembly [^>]*' "$out/vb.xml" 2>/dev/null)
+  [[ "$a" == *' total="'[1-9]* && "$a" == *' failed="0"'* && "$a" == *' errors="0"'* ]] || rc=1; }
 [ -s "$out/vb.xml" ] || { echo "The VB test runner ended without results"; echo '<assembly failed="1" />' >"$out/vb.xml"; }
 for p in tests/*/*.csproj; do
   [ -e "$p" ] || continue
