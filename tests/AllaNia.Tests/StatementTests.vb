@@ -31,19 +31,20 @@ Public Class StatementTests
         CType(t.GetProperty("BtnOk", fl).GetValue(f), Button).PerformClick()
     End Sub
 
-    ''' <summary>Debit less credit of an account in the year, as the ledger holds it.</summary>
+    ''' <summary>Debit less credit of an account in the year at HO (the statements' default branch), as the ledger holds it.</summary>
     Private Shared Function Bal(code As String) As Double
-        Return CDbl(Q("select coalesce(sum(case when le_tc='1' then le_amt else -le_amt end),0) from ledger where le_cod='" & code & "' and le_dt<='2027-03-31'").Rows(0)(0))
+        Return CDbl(Q("select coalesce(sum(case when le_tc='1' then le_amt else -le_amt end),0) from ledger where le_cod='" & code & "' and le_bc='HO' and le_dt<='2027-03-31'").Rows(0)(0))
     End Function
 
-    ''' <summary>Income less expenditure of the year (groups of type 2 and 3), as the ledger holds it.</summary>
-    Private Shared Function Profit() As Double
-        Return CDbl(Q("select coalesce(sum(case when le_tc='2' then le_amt else -le_amt end),0) from ledger l join acmas a on a.ac_cod=l.le_cod join groupmas g on g.gr_cod=a.ac_gc where g.gr_typ in (2,3) and l.le_dt<='2027-03-31'").Rows(0)(0))
+    ''' <summary>Income less expenditure of the year at branch bc ("" every branch; groups of type 2 and 3), as the ledger holds it.</summary>
+    Private Shared Function Profit(Optional bc As String = "HO") As Double
+        Return CDbl(Q("select coalesce(sum(case when le_tc='2' then le_amt else -le_amt end),0) from ledger l join acmas a on a.ac_cod=l.le_cod join groupmas g on g.gr_cod=a.ac_gc where g.gr_typ in (2,3) and '" & bc & "' in ('', l.le_bc) and l.le_dt<='2027-03-31'").Rows(0)(0))
     End Function
 
-    Private Shared Function Row(t As DataTable, col As String, value As String) As DataRow
+    ''' <summary>The first row whose col is value (and, in a branch-wise table, whose BRANCH is branch).</summary>
+    Private Shared Function Row(t As DataTable, col As String, value As String, Optional branch As String = Nothing) As DataRow
         Assert.True(t IsNot Nothing, "no table")
-        Dim r = t.Rows.Cast(Of DataRow)().FirstOrDefault(Function(x) Convert.ToString(x(col)).Trim() = value)
+        Dim r = t.Rows.Cast(Of DataRow)().FirstOrDefault(Function(x) Convert.ToString(x(col)).Trim() = value AndAlso (branch Is Nothing OrElse x("BRANCH").ToString() = branch))
         Assert.True(r IsNot Nothing, value & " not in" & Environment.NewLine & Dump(t))
         Return r
     End Function
@@ -203,7 +204,7 @@ Public Class StatementTests
                    Show(f)
                    Dim t = Grid(f, "PivotGridControl1")
                    Assert.Equal(Bal("T2SA"), CDbl(Row(t, "AC_NM", "T2 SALES")("CLB")))
-                   Assert.Equal(Profit(), CDbl(Row(t, "AC_NM", "Net Profit")("CLB")), 2)
+                   Assert.Equal(Profit(""), CDbl(Row(t, "AC_NM", "Net Profit")("CLB")), 2)
                    f.Close()
                End Sub)
     End Sub
@@ -231,8 +232,8 @@ Public Class StatementTests
                    Dim f = OpenFrom(Of BRBSHEET)(m.BalanceSheetConsolidatedToolStripMenuItem)
                    Show(f)
                    Dim t = Grid(f, "PivotGridControl1")
-                   Assert.Equal(-Bal("T2CP"), CDbl(Row(t, "AC_NM", "T2 CAPITAL")("CLB")))
-                   Assert.Equal(Profit(), CDbl(Row(t, "AC_NM", "Net Profit")("CLB")), 2)
+                   Assert.Equal(-Bal("T2CP"), CDbl(Row(t, "AC_NM", "T2 CAPITAL", "HEAD OFFICE")("CLB")))
+                   Assert.Equal(Profit(), CDbl(Row(t, "AC_NM", "Net Profit", "HEAD OFFICE")("CLB")), 2)
                    f.Close()
                End Sub)
     End Sub
