@@ -75,8 +75,10 @@ Partial Public Class DBService
         End Using
     End Function
 
-    ' The bills of the period and branch (@f, @t, @bc '' every branch), cancelled ones left out, with their lines.
-    Private Const SalesBills As String = "from salhead h where h.sh_dt >= @f and h.sh_dt < @t and (@bc = '' or h.sh_brcod = @bc) and coalesce(h.sh_flg, '') <> 'C' "
+    ' A bill (h) of the period and branch (@f, @t, @bc '' every branch) that is not cancelled.
+    Private Const KeptBill As String = "h.sh_dt >= @f and h.sh_dt < @t and (@bc = '' or h.sh_brcod = @bc) and coalesce(h.sh_flg, '') <> 'C' "
+    ' The bills of the period and branch, cancelled ones left out, with their lines.
+    Private Const SalesBills As String = "from salhead h where " & KeptBill
     Private Const SalesNet As String = "(coalesce(h.sh_amt, 0) - coalesce(h.sh_disamt, 0) + coalesce(h.sh_tax, 0) + coalesce(h.sh_cess, 0) + coalesce(h.sh_coi, 0))"
     Private Const LineValue As String = "(coalesce(d.sd_amt, 0) - coalesce(d.sd_disamt, 0))"
     Private Const LineCost As String = "(coalesce(d.sd_lcost, 0) * (coalesce(d.sd_qty, 0) + coalesce(d.sd_frq, 0)) / coalesce(nullif(d.sd_un, 0), 1))"
@@ -87,7 +89,7 @@ Partial Public Class DBService
             "coalesce(r.rm_nm, '') as ""RM_NM"", d.sd_dt as ""SD_DT"", coalesce(p.pm_nm, d.sd_pn) as pm_nm, d.sd_qty, d.sd_bun, d.sd_uom, " &
             LineValue & " as sd_amt, " & LineCost & " as sd_lcost " &
             "from salhead h join saldet d on d.sd_shid = h.sh_id left join promas p on p.pm_id = d.sd_pmid left join repmas r on r.rm_cod = h.sh_rc " &
-            "where h.sh_dt >= @f and h.sh_dt < @t and (@bc = '' or h.sh_brcod = @bc) and coalesce(h.sh_flg, '') <> 'C' order by h.sh_dt, h.sh_id, d.sd_slno",
+            "where " & KeptBill & "order by h.sh_dt, h.sh_id, d.sd_slno",
             "f", StmDate(Dtfr), "t", StmDate(Dtto).AddDays(1), "bc", Trim(Brcod))
     End Function
 
@@ -132,7 +134,7 @@ Partial Public Class DBService
         Return GetDataSet(SalesCon(Scon), "select h.sh_rc as ""Sh_RC"", coalesce(r.rm_nm, '') as ""RM_NM"", h.sh_no as ""SH_NO"", to_char(h.sh_dt, 'DD/MM/YYYY') as ""SH_DT"", " &
             "h.sh_name as ""SH_NAME"", coalesce(h.sh_amt, 0) as ""Amount"", coalesce(h.sh_disamt, 0) as ""Discount"", coalesce(h.sh_tax, 0) + coalesce(h.sh_cess, 0) as ""Tax"", " &
             SalesNet & " as ""Net"" from salhead h left join repmas r on r.rm_cod = h.sh_rc " &
-            "where h.sh_dt >= @f and h.sh_dt < @t and (@bc = '' or h.sh_brcod = @bc) and coalesce(h.sh_flg, '') <> 'C' order by h.sh_rc, h.sh_dt, h.sh_id",
+            "where " & KeptBill & "order by h.sh_rc, h.sh_dt, h.sh_id",
             "f", StmDate(Dtfr), "t", StmDate(Dtto).AddDays(1), "bc", Trim(Brcod))
     End Function
 
@@ -151,7 +153,7 @@ Partial Public Class DBService
             "coalesce(max(a.ac_nm), max(h.sh_name)) as ac_nm, d.sd_pn, sum(d.sd_qty) as sd_qty, max(coalesce(nullif(p.pm_un, 0), 1)) as pm_un, max(p.pm_uom) as pm_uom, " &
             "sum(coalesce(d.sd_amt, 0)) as sd_amt, sum(coalesce(d.sd_disamt, 0)) as sd_disamt " &
             "from salhead h join saldet d on d.sd_shid = h.sh_id left join promas p on p.pm_id = d.sd_pmid left join repmas r on r.rm_cod = h.sh_rc " &
-            "left join acmas a on a.ac_cod = h.sh_cucod where h.sh_dt >= @f and h.sh_dt < @t and (@bc = '' or h.sh_brcod = @bc) and coalesce(h.sh_flg, '') <> 'C' and (@rc = '' or h.sh_rc = @rc) " &
+            "left join acmas a on a.ac_cod = h.sh_cucod where " & KeptBill & "and (@rc = '' or h.sh_rc = @rc) " &
             "group by coalesce(h.sh_rc, ''), coalesce(h.sh_cucod, ''), " & NoCustomer & ", d.sd_pn order by 1, 3, 5",
             "f", StmDate(Dtfr), "t", StmDate(Dtto).AddDays(1), "bc", Trim(Brcod), "rc", Trim(Rep))
     End Function
@@ -167,7 +169,7 @@ Partial Public Class DBService
 
     ' The sales lines of the period and branch (cancelled bills left out) with their bill, product and customer (h, d, p, a), for the analysis reports below.
     Private Const SalesLines As String = "from salhead h join saldet d on d.sd_shid = h.sh_id left join promas p on p.pm_id = d.sd_pmid left join acmas a on a.ac_cod = h.sh_cucod " &
-        "where h.sh_dt >= @f and h.sh_dt < @t and (@bc = '' or h.sh_brcod = @bc) and coalesce(h.sh_flg, '') <> 'C' "
+        "where " & KeptBill
     ' A bill without a customer code stands under its own name (the bills with one, under their code).
     Private Const NoCustomer As String = "case when coalesce(h.sh_cucod, '') = '' then coalesce(h.sh_name, '') end"
     Private Const LineSums As String = "sum(d.sd_qty / coalesce(nullif(d.sd_un, 0), 1)) as ""Qty"", sum(" & LineValue & ") as ""Sales"", sum(" & LineCost & ") as ""Cost"", " &
@@ -194,7 +196,7 @@ Partial Public Class DBService
     Public Function fvGetSalesSummary(ByVal sConnStr As String, ByVal FromDt As String, ByVal ToDt As String, ByVal BRCOD As String) As DataSet
         Return GetDataSet(sConnStr, "select coalesce(h.sh_rc, '') as ""Code"", coalesce(max(r.rm_nm), '') as ""SalesMan"", count(*) as ""Bills"", sum(coalesce(h.sh_amt, 0)) as ""Amount"", " &
             "sum(coalesce(h.sh_disamt, 0)) as ""Discount"", sum(coalesce(h.sh_tax, 0) + coalesce(h.sh_cess, 0)) as ""Tax"", sum(" & SalesNet & ") as ""Net"" " &
-            "from salhead h left join repmas r on r.rm_cod = h.sh_rc where h.sh_dt >= @f and h.sh_dt < @t and (@bc = '' or h.sh_brcod = @bc) and coalesce(h.sh_flg, '') <> 'C' " &
+            "from salhead h left join repmas r on r.rm_cod = h.sh_rc where " & KeptBill &
             "group by coalesce(h.sh_rc, '') order by 1",
             "f", StmDate(FromDt), "t", StmDate(ToDt).AddDays(1), "bc", Trim(BRCOD))
     End Function
@@ -204,7 +206,7 @@ Partial Public Class DBService
         Dim L() As String = StockListOf(Opt)
         Return GetDataSet(SalesCon(Scon), "select coalesce(max(r.rm_nm), h.sh_rc) as ""SalesMan"", coalesce(max(g." & L(2) & "), p." & L(3) & ") as ""Name"", " & LineSums & " " &
             "from salhead h join saldet d on d.sd_shid = h.sh_id join promas p on p.pm_id = d.sd_pmid left join " & L(0) & " g on g." & L(1) & " = p." & L(3) & " " &
-            "left join repmas r on r.rm_cod = h.sh_rc where h.sh_dt >= @f and h.sh_dt < @t and (@bc = '' or h.sh_brcod = @bc) and coalesce(h.sh_flg, '') <> 'C' and (@rc = '' or h.sh_rc = @rc) " &
+            "left join repmas r on r.rm_cod = h.sh_rc where " & KeptBill & "and (@rc = '' or h.sh_rc = @rc) " &
             "and upper(p." & L(3) & "::text) = any(@codes) group by h.sh_rc, p." & L(3) & " order by 1, 2",
             "f", StmDate(Dtfr), "t", StmDate(Dtto).AddDays(1), "bc", Trim(Brcod), "rc", Trim(RepList), "codes", StockListCodes(List))
     End Function
