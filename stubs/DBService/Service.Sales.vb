@@ -194,12 +194,9 @@ Partial Public Class DBService
                         Dim Acc As String = CStr(P("pm_saaccod"))
                         If Not Post.ContainsKey(Acc) Then Post(Acc) = 0
                         Post(Acc) += Totval - Idis + Cess + Cess2
-                        Dim Gst As DataRow = Fill(Cn, "select coalesce(nullif(tx_sgstac, ''), @acc::citext), coalesce(nullif(tx_cgstac, ''), @acc::citext), coalesce(nullif(tx_igstac, ''), @acc::citext) " &
-                            "from (select 1) o left join ptxmas on tx_per = @per", "", New Object() {"acc", Acc, "per", Tax}).Tables(0).Rows(0)
-                        For Each G As Object() In {New Object() {Gst(0), Sgst}, New Object() {Gst(1), Cgst}, New Object() {Gst(2), Igst}}
-                            If CDbl(G(1)) = 0 Then Continue For
-                            If Not Post.ContainsKey(CStr(G(0))) Then Post(CStr(G(0))) = 0
-                            Post(CStr(G(0))) += CDbl(G(1))
+                        For Each G As KeyValuePair(Of String, Double) In GstPosts(Cn, Acc, Tax, Sgst, Cgst, Igst)
+                            If Not Post.ContainsKey(G.Key) Then Post(G.Key) = 0
+                            Post(G.Key) += G.Value
                         Next
                     Next
                     ' Delivery notes in the bill are invoiced now, each once: what they hold leaves st_dcqty.
@@ -292,6 +289,20 @@ Partial Public Class DBService
             AddLedger(Cn, "02", Vn, Sn, Bdt, "COI", SalesAcid(Cn, "COI"), "2", Coi, Billno, "", Bdt, Nothing, "", Nothing, "", "", Nothing, Brcod, Brid, "", Crcode, SalesAcid(Cn, Crcode))
         End If
     End Sub
+
+    ''' <summary>
+    ''' The accounts a line's GST goes to, each with its SGST, CGST or IGST (those not 0): the rate Per's sales
+    ''' GST accounts (ptxmas tx_sgstac, tx_cgstac, tx_igstac), else the sales account Acc.
+    ''' </summary>
+    Private Function GstPosts(ByVal Cn As NpgsqlConnection, ByVal Acc As String, ByVal Per As Double, ByVal Sgst As Double, ByVal Cgst As Double, ByVal Igst As Double) As List(Of KeyValuePair(Of String, Double))
+        Dim Gst As DataRow = Fill(Cn, "select coalesce(nullif(tx_sgstac, ''), @acc::citext), coalesce(nullif(tx_cgstac, ''), @acc::citext), coalesce(nullif(tx_igstac, ''), @acc::citext) " &
+            "from (select 1) o left join ptxmas on tx_per = @per", "", New Object() {"acc", Acc, "per", Per}).Tables(0).Rows(0)
+        Dim Posts As New List(Of KeyValuePair(Of String, Double))
+        For Each G As Object() In {New Object() {Gst(0), Sgst}, New Object() {Gst(1), Cgst}, New Object() {Gst(2), Igst}}
+            If CDbl(G(1)) <> 0 Then Posts.Add(New KeyValuePair(Of String, Double)(CStr(G(0)), CDbl(G(1))))
+        Next
+        Return Posts
+    End Function
 
     Private Function SalesAcid(ByVal Cn As NpgsqlConnection, ByVal Cod As String) As Object
         If Trim(Cod) = "" Then Return Nothing
@@ -623,13 +634,13 @@ Partial Public Class DBService
                         If Stid <> 0 Then Run(Cn, "update stomas set st_qty = coalesce(st_qty, 0) + @q where st_id = @id", "q", Q, "id", Stid)
                         If Not Post.ContainsKey(Acc) Then Post(Acc) = 0
                         Post(Acc) += V
-                        ' The line's GST comes back from the accounts a bill posts it to: the rate's GST accounts, else the product's sales account.
-                        For Each G As DataRow In Fill(Cn, "select g.ac, g.amt from sretdet d join promas p on p.pm_id = d.sd_pmid left join ptxmas t on t.tx_per = d.sd_stper " &
-                                "cross join lateral (values (coalesce(nullif(t.tx_sgstac, ''), p.pm_saaccod, ''), d.sd_sgstamt), (coalesce(nullif(t.tx_cgstac, ''), p.pm_saaccod, ''), d.sd_cgstamt), " &
-                                "(coalesce(nullif(t.tx_igstac, ''), p.pm_saaccod, ''), d.sd_igstamt)) g(ac, amt) where d.sd_shid = @id and d.sd_slno = @sl and g.amt <> 0", "", New Object() {"id", Shid, "sl", Sl}).Tables(0).Rows
-                            If Not Post.ContainsKey(CStr(G("ac"))) Then Post(CStr(G("ac"))) = 0
-                            Post(CStr(G("ac"))) += CDbl(G("amt"))
-                            Post(Acc) = Math.Round(Post(Acc) - CDbl(G("amt")), Math.Max(Decpos, 0))
+                        ' The line's GST comes back from the accounts a bill posts it to (GstPosts with the product's sales account).
+                        Dim D As DataRow = Fill(Cn, "select coalesce(p.pm_saaccod, '') as acc, coalesce(d.sd_stper, 0) as per, coalesce(d.sd_sgstamt, 0) as sgst, coalesce(d.sd_cgstamt, 0) as cgst, " &
+                            "coalesce(d.sd_igstamt, 0) as igst from sretdet d join promas p on p.pm_id = d.sd_pmid where d.sd_shid = @id and d.sd_slno = @sl", "", New Object() {"id", Shid, "sl", Sl}).Tables(0).Rows(0)
+                        For Each G As KeyValuePair(Of String, Double) In GstPosts(Cn, CStr(D("acc")), CDbl(D("per")), CDbl(D("sgst")), CDbl(D("cgst")), CDbl(D("igst")))
+                            If Not Post.ContainsKey(G.Key) Then Post(G.Key) = 0
+                            Post(G.Key) += G.Value
+                            Post(Acc) = Math.Round(Post(Acc) - G.Value, Math.Max(Decpos, 0))
                         Next
                     Next
                     Dim Vn As Double = CDbl(Scalar(Cn, "select coalesce(max(le_vn), 0) + 1 from ledger where le_vtyp = '07'"))
