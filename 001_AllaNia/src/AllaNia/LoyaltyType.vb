@@ -70,6 +70,10 @@ Public Class LoyaltyType
         DgvDet.Columns("LD_GPCOD").HeaderText = "Group"
         DgvDet.Columns("LD_CATCOD").HeaderText = "Category"
         DgvDet.Columns("LD_PER").HeaderText = "Disc %"
+        ' The blank row must stay last: a header click would sort it (and the one added on typing) elsewhere.
+        For Each c As DataGridViewColumn In DgvDet.Columns
+            c.SortMode = DataGridViewColumnSortMode.NotSortable
+        Next
     End Sub
 
     ''' <summary>Typing into the blank last row gives the grid the next blank row.</summary>
