@@ -29,4 +29,36 @@ Public Class ScreenLockTests2
                    End Try
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub POS_s_Copy_shows_the_copy_panel_and_its_Ok_takes_the_saved_bill()
+        Ui.Run(Sub()
+                   Dim m = T2.Admin()
+                   T2.Account("X58SALES", "X58 SALES ACCOUNT", "SA")
+                   Exec("insert into promas (pm_cod, pm_nm, pm_un, pm_srt, pm_mrp, pm_saaccod) select 'X58P', 'ITEM X58P', 1, 15, 15, 'X58SALES' where not exists (select 1 from promas where pm_cod = 'X58P')",
+                        "insert into stomas (st_cod, st_pmid, st_brcod, st_qty, st_nrt, st_srt, st_mrp) select pm_cod, pm_id, 'HO', 50, 5, 15, 15 from promas where pm_cod = 'X58P' and not exists (select 1 from stomas where st_cod = 'X58P')")
+                   Dim p = OpenFrom(Of POSNEW)(m.POSBillingToolStripMenuItem)
+                   Ui.CloseModalForms = True
+                   Try
+                       p.TxtRc.Text = "R01"
+                       TypeIn(p.TxtPc, "X58P")
+                       Click(p.BtnPayCash)
+                       p.TxtCashPaid2.Text = "15"
+                       ' The save prints the bill (View_Bill); the customer's name asked first is left blank.
+                       Click(p.BtnCashOk2)
+                       Dim no = Scalar("select h.sh_no from salhead h join saldet d on d.sd_shid = h.sh_id where d.sd_pc = 'X58P' order by h.sh_id desc")
+                       Click(p.BtnCopy)
+                       Assert.True(p.GrpCopy.Visible)
+                       Assert.Equal(no, Trim(p.TxtCno.Text))
+                       ' Ok looks the bill up as its number is left, prints its copy and goes back to the entry panel.
+                       Click(p.BtnCopyOk)
+                       Assert.Equal(15.0, Val(p.LblCopyAmt.Text))
+                       Assert.False(p.GrpCopy.Visible)
+                       Assert.True(p.PnlSub.Visible)
+                       CloseAll()
+                   Finally
+                       Ui.CloseModalForms = False
+                   End Try
+               End Sub)
+    End Sub
 End Class

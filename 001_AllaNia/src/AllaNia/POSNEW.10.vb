@@ -102,6 +102,9 @@ Partial Public Class POSNEW
     End Sub
 
     Private Sub BtnCopy_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnCopy.Click
+        ' The copy panel lies in PnlSub2, shown in place of the entry panel as Home Delivery's is.
+        PnlSub.Visible = False
+        PnlSub2.Visible = True
         GrpCopy.Visible = True
         TxtCno.Text = Billdata.Billno
         CmbCtyp.SelectedIndex = 0
