@@ -190,7 +190,8 @@ Partial Public Class DBService
                     End If
                     For Each L As Dictionary(Of String, String) In Lines
                         Dim Cod As String = UCase(Field(L, "le_cod"))
-                        If Cod = "" Then Continue For
+                        ' A lone "." is the screens' mark that line entry ended (it goes to the narration), not an account.
+                        If Cod = "" OrElse Cod = "." Then Continue For
                         Dim Tc As String
                         Dim Amt As Double
                         If HeadTc = "" Then

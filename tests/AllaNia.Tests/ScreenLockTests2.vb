@@ -61,4 +61,30 @@ Public Class ScreenLockTests2
                    End Try
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub A_debit_note_s_lone_dot_code_goes_to_the_narration_and_is_not_saved_as_a_line()
+        Ui.Run(Sub()
+                   Dim m = T2.Admin()
+                   T2.Account("X58PU", "X58 PURCHASES", "PU")
+                   T2.Account("X58PV", "X58 PURCHASES 2", "PU")
+                   Dim f = OpenFrom(Of DRNote)(m.DrNote)
+                   f.TxtVou.Select()
+                   Dim vn = Val(f.TxtVou.Text)
+                   Leave(f.TxtVou)
+                   TypeIn(f.txtcode, "S001")
+                   TypeIn(f.txtBc, "HO")
+                   Dim g = f.DgvVehicle
+                   GridTyping.Type(g, 0, "le_cod", "X58PU")
+                   GridTyping.Type(g, 0, "le_amt", "40")
+                   GridTyping.Type(g, 1, "le_cod", "X58PV")
+                   GridTyping.Type(g, 1, "le_amt", "25")
+                   GridTyping.Type(g, 2, "le_cod", ".")
+                   Assert.Same(f.TxtNar, f.ActiveControl)
+                   TypeIn(f.TxtNar, "X58 NOTE")
+                   Click(f.CmdSave)
+                   Assert.Equal("2", Scalar("select count(*) from ledger where le_vtyp = 'OD' and le_vn = " & vn & " and le_sn > 0"))
+                   CloseAll()
+               End Sub)
+    End Sub
 End Class

@@ -697,8 +697,10 @@ NxRec:
         ElseIf e.ColumnIndex = LastCol Then
             SendKeys.Send("{home}")
         ElseIf e.ColumnIndex = 1 Then
+            ' A lone "." goes to the narration instead (TxtNar.Focus() in CellValidating does not take under Mono).
             BeginInvoke(New MethodInvoker(Sub()
-                                              If ActiveControl Is DgvVehicle AndAlso e.RowIndex < DgvVehicle.RowCount Then DgvVehicle.CurrentCell = DgvVehicle.Item(3, e.RowIndex)
+                                              If ActiveControl IsNot DgvVehicle OrElse e.RowIndex >= DgvVehicle.RowCount Then Exit Sub
+                                              If Trim(RnullS(DgvVehicle.Item(1, e.RowIndex).Value)) = "." Then TxtNar.Focus() Else DgvVehicle.CurrentCell = DgvVehicle.Item(3, e.RowIndex)
                                           End Sub))
         End If
     End Sub
