@@ -184,13 +184,13 @@ Partial Public Class DBService
                         Sl += 1
                         Run(Cn, "insert into " & Det & " (sd_shid, sd_brcod, sd_brid, sd_tc, sd_no, sd_dt, sd_slno, sd_pc, sd_pmid, sd_pn, sd_des, sd_typ, sd_stid, sd_qty, sd_frq, sd_un, sd_bun, sd_uom, " &
                             "sd_srt, sd_mrp, sd_crt, sd_wrt, sd_retrate, sd_lcost, sd_amt, sd_disper, sd_disamt, sd_odis, sd_stper, sd_taxamt, sd_sgstamt, sd_cgstamt, sd_igstamt, sd_cess, sd_cess2, " &
-                            "sd_cessamt, sd_cessamt2, sd_hsn, sd_dcsdid, sd_jobid) values (@shid, @br, @brid, @tc, @no, @dt, @sl, @pc, @pmid, @pn, @des, @typ, @stid, @qty, @frq, @un, @bun, @uom, " &
-                            "@srt, @mrp, @crt, @wrt, @ret, @lcost, @amt, @disper, @disamt, @odis, @stper, @tax, @sgst, @cgst, @igst, @cess, @cess2, @cessamt, @cessamt2, @hsn, @dcsdid, @jobid)",
+                            "sd_cessamt, sd_cessamt2, sd_hsn, sd_dcsdid, sd_jobid, sd_promodisper) values (@shid, @br, @brid, @tc, @no, @dt, @sl, @pc, @pmid, @pn, @des, @typ, @stid, @qty, @frq, @un, @bun, @uom, " &
+                            "@srt, @mrp, @crt, @wrt, @ret, @lcost, @amt, @disper, @disamt, @odis, @stper, @tax, @sgst, @cgst, @igst, @cess, @cess2, @cessamt, @cessamt2, @hsn, @dcsdid, @jobid, @promo)",
                             "shid", Salid, "br", Brcod, "brid", Brid, "tc", Tc, "no", Billno, "dt", Bdt, "sl", Sl, "pc", P("pm_cod"), "pmid", CLng(P("pm_id")),
                             "pn", If(L.Text("TRD_NM") = "", P("pm_nm"), L.Text("TRD_NM")), "des", L.Text("TRD_DES"), "typ", Btyp, "stid", Stid, "qty", Qty, "frq", Frq, "un", Pmun, "bun", Bun,
                             "uom", If(L.Text("TRD_UOM") = "", P("pm_uom"), L.Text("TRD_UOM")), "srt", Srate, "mrp", L.Num("TRD_MRP"), "crt", P("pm_crt"), "wrt", P("pm_wrt"), "ret", P("pm_srt"),
                             "lcost", Lcost, "amt", Totval, "disper", L.Num("TRD_DIS"), "disamt", Idis, "odis", Odis, "stper", Tax, "tax", Itax, "sgst", Sgst, "cgst", Cgst, "igst", Igst,
-                            "cess", L.Num("TRD_CESS"), "cess2", L.Num("TRD_CESS2"), "cessamt", Cess, "cessamt2", Cess2, "hsn", P("pm_hsn"), "dcsdid", CLng(L.Num("TRD_SDID")), "jobid", CLng(L.Num("TRD_JOBID")))
+                            "cess", L.Num("TRD_CESS"), "cess2", L.Num("TRD_CESS2"), "cessamt", Cess, "cessamt2", Cess2, "hsn", P("pm_hsn"), "dcsdid", CLng(L.Num("TRD_SDID")), "jobid", CLng(L.Num("TRD_JOBID")), "promo", L.Num("TRD_PROMODISPER"))
                         Dim Acc As String = CStr(P("pm_saaccod"))
                         If Not Post.ContainsKey(Acc) Then Post(Acc) = 0
                         Post(Acc) += Totval - Idis + Cess + Cess2
@@ -413,8 +413,8 @@ Partial Public Class DBService
 
     ''' <summary>
     ''' Cancels sales bill sBillno (id DSalid) of branch sBrcod: the bill is flagged 'C', its stock
-    ''' goes back to its stomas rows, and its sales voucher and payments are taken out. The answer is
-    ''' the message the screen shows.
+    ''' goes back to its stomas rows, and its sales voucher, payments and the points it earned are taken
+    ''' out. The answer is the message the screen shows.
     ''' </summary>
     Public Function fsCancelBill(ByVal sCons As String, ByVal sBillno As String, ByVal sTyp As String, ByVal sBrcod As String, ByVal SUser As String, ByVal DSalid As Double, ByVal sBdt As String, ByVal acbase As String, ByVal wusr As String, ByVal wpwd As String) As String
         Try
@@ -429,6 +429,7 @@ Partial Public Class DBService
                         "where sd_shid = @id group by sd_stid) d where stomas.st_id = d.sd_stid", "id", Id)
                     Run(Cn, "delete from ledger where le_vtyp = '02' and le_rn = @no and le_bc = @br", "no", Trim(sBillno), "br", Trim(sBrcod))
                     Run(Cn, "delete from credit where cr_shid = @id and cr_brcod = @br", "id", Id, "br", Trim(sBrcod))
+                    Run(Cn, "delete from points where p_billno = @no and p_brcod = @br and p_trn = 1", "no", Trim(sBillno), "br", Trim(sBrcod))
                     Tr.Commit()
                 End Using
             End Using
@@ -509,7 +510,8 @@ Partial Public Class DBService
         Dim Srate As Double = L.Num("TRD_SRT") / Bun * Pmun
         If Incl = 1 Then Srate = Math.Round(Srate / (100 + Tax) * 100, 2)
         Dim Totval As Double = Math.Round(Srate * Qty / Pmun, Decpos)
-        Dim Idis As Double = Math.Round(Totval * (L.Num("TRD_DIS") + Odis) / 100, Decpos)
+        ' A sales return's line takes off the discount its screen reckoned from the bill's line, bill and loyalty %.
+        Dim Idis As Double = If(Det = "sretdet", L.Num("TRD_DISAMT"), Math.Round(Totval * (L.Num("TRD_DIS") + Odis) / 100, Decpos))
         Dim Itax As Double = If(Ftyp = 2, 0, Math.Round((Totval - Idis) * Tax / 100, Decpos))
         Dim Cess As Double = If(Ftyp = 2, 0, Math.Round((Totval - Idis) * L.Num("TRD_CESS") / 100, Decpos))
         Dim Stid As Long = CLng(L.Num("TRD_STID"))
@@ -666,12 +668,13 @@ Partial Public Class DBService
     ''' <summary>
     ''' A sales bill's lines with its head and what of each is left to return, its returns not cancelled
     ''' taken off (CreditNote's recall of a bill); a line with nothing left comes flagged '*' (SH_FLG), which
-    ''' the screen does not load; the member and the points the bill earned (p_lmcod, p_pointamt).
+    ''' the screen does not load; each line's loyalty % as Billing saved it (SD_promodisper); the member and the
+    ''' points the bill earned (p_lmcod, p_pointamt).
     ''' </summary>
     Public Function fvGetrecallBillFORSRT(ByVal sc As String, ByVal sBillno As String, ByVal sBrcod As String) As DataSet
         Return GetDataSet(sc, "select h.sh_id, h.SH_CUCOD, h.SH_DISPER, h.SH_DT, case when coalesce(d.sd_qty, 0) + coalesce(d.sd_frq, 0) - r.q - r.f <= 0 then '*' else h.SH_FLG end as SH_FLG, " &
             "h.SH_RATETYP, d.sd_id, d.SD_PC, d.SD_PN, d.SD_TC, d.SD_QTY - r.q as SD_QTY, d.SD_FRQ - r.f as SD_FRQ, d.SD_BUN, d.SD_UN, d.SD_UOM, d.SD_SRT, d.SD_MRP, d.SD_AMT, d.SD_DISPER, d.SD_DISAMT, d.SD_STPER, " &
-            "d.SD_TAXAMT, d.SD_CESS, d.SD_CESS2, d.SD_CESSAMT, d.SD_LCOST, d.SD_STID, 0 as SD_promodisper, p.PM_BARCODE, h.sh_amt as p_billamt, coalesce(pt.p_lmcod, '') as p_lmcod, 0 as p_lmid, " &
+            "d.SD_TAXAMT, d.SD_CESS, d.SD_CESS2, d.SD_CESSAMT, d.SD_LCOST, d.SD_STID, coalesce(d.sd_promodisper, 0) as SD_promodisper, p.PM_BARCODE, h.sh_amt as p_billamt, coalesce(pt.p_lmcod, '') as p_lmcod, 0 as p_lmid, " &
             "coalesce(pt.p_pointamt, 0) as p_pointamt from salhead h join saldet d on d.sd_shid = h.sh_id left join promas p on p.pm_id = d.sd_pmid " &
             "left join points pt on pt.p_billno = h.sh_no and pt.p_brcod = h.sh_brcod and pt.p_trn = 1 " &
             "cross join lateral (select coalesce(sum(x.sd_qty), 0) as q, coalesce(sum(x.sd_frq), 0) as f from sretdet x where x.sd_salsdid = d.sd_id " &
@@ -732,7 +735,8 @@ Partial Public Class DBService
     ''' Redeems Amt points of loyalty member lmcod (its code or mobile; given back as its code) in
     ''' branch Brcod on Dt (Redeem Point): a redeem numbered in the year, and the points taken off
     ''' (points, p_trn -1). The answer is the redeem number, or a text starting with Error when the
-    ''' member is unknown or has fewer points.
+    ''' member is unknown or has fewer points (with sysc's same-day redeem off, the points earned on Dt
+    ''' not counted, as Billing leaves them out).
     ''' </summary>
     Public Function fsUpdateRedeem(ByRef lmcod As String, ByVal Amt As Double, ByVal Brcod As String, ByVal Dt As String, ByVal Rmcod As String, ByVal Sc As String) As String
         Try
@@ -741,11 +745,12 @@ Partial Public Class DBService
                     Dim Cod As Object = Scalar(Cn, "select lm_cod from loyaltymas where (lm_cod = @c or lm_mobile = @c) and coalesce(lm_inactive, 0) = 0 order by (lm_cod = @c) desc limit 1", "c", Trim(lmcod))
                     If Cod Is Nothing Then Return "Error Member not found"
                     lmcod = CStr(Cod)
-                    Dim Bal As Double = CDbl(Scalar(Cn, "select coalesce(sum(p_pointamt * p_trn), 0) from points where p_lmcod = @c", "c", lmcod))
+                    Dim Rdt As Date = Date.ParseExact(Dt, "yyyy-MM-dd", CultureInfo.InvariantCulture)
+                    Dim Bal As Double = CDbl(Scalar(Cn, "select coalesce(sum(p_pointamt * p_trn), 0) - coalesce(sum(p_pointamt) filter (where p_trn = 1 and p_dt::date = @dt " &
+                        "and (select coalesce(sy_samedayredeem, 0) from sysc limit 1) = 0), 0) from points where p_lmcod = @c", "c", lmcod, "dt", Rdt))
                     If Amt <= 0 OrElse Amt > Bal Then Return "Error Points more than balance " & Bal.ToString(CultureInfo.InvariantCulture)
                     Run(Cn, "lock table redeem in exclusive mode")
                     Dim No As String = CStr(Scalar(Cn, "select (coalesce(max(rd_no::numeric), 0) + 1)::text from redeem where rd_no ~ '^[0-9]+$'"))
-                    Dim Rdt As Date = Date.ParseExact(Dt, "yyyy-MM-dd", CultureInfo.InvariantCulture)
                     Run(Cn, "insert into redeem (rd_no, rd_dt, rd_lmcod, rd_amt, rd_brcod, rd_rmcod) values (@no, @dt, @c, @amt, @br, @rm)",
                         "no", No, "dt", Rdt, "c", lmcod, "amt", Amt, "br", Trim(Brcod), "rm", Trim(Rmcod))
                     Run(Cn, "insert into points (p_lmcod, p_dt, p_billno, p_brcod, p_pointamt, p_trn) values (@c, @dt, @no, @br, @amt, -1)",

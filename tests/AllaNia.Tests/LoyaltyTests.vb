@@ -71,4 +71,93 @@ Public Class LoyaltyTests
                    End Try
                End Sub)
     End Sub
+
+    ''' <summary>Runs body with loyalty on at 2 points a unit, Same day Point Redeem No, tier-1 type L59 GOLD
+    ''' (3 % on group L59G) and product L59A at 17.50 of that group; the settings are put back after.</summary>
+    Private Shared Sub WithLoyalty(body As Action(Of Mainform))
+        Ui.Run(Sub()
+                   Dim m = T2.Admin()
+                   Dim was = Rows("select sy_cusloy, sy_cuspoint, sy_samedayredeem from sysc")(0)
+                   Try
+                       Product("L59A", "L59G", 17.5)
+                       Exec("insert into loyaltytype (lt_id, lt_nm, lt_ttyp, lt_ctyp, lt_freeze) select 959, 'L59 GOLD', 1, 0, 0 where not exists (select 1 from loyaltytype where lt_id = 959)",
+                            "insert into loyaltytypedet (ld_ltid, ld_sn, ld_gpcod, ld_per) select 959, 1, 'L59G', 3 where not exists (select 1 from loyaltytypedet where ld_ltid = 959)",
+                            "update sysc set sy_cusloy = 1, sy_cuspoint = 2, sy_samedayredeem = 0")
+                       body(m)
+                   Finally
+                       Exec("update sysc set sy_cusloy = " & was(0) & ", sy_cuspoint = " & was(1) & ", sy_samedayredeem = " & was(2))
+                       FigureTests.Close()
+                   End Try
+               End Sub)
+    End Sub
+
+    ''' <summary>Member code of type L59 GOLD with mobile 9000000590 + n and no points, billed qty of L59A to CASH
+    ''' through Billing; the bill's number.</summary>
+    Private Shared Function MemberBill(m As Mainform, code As String, n As Integer, qty As Integer) As String
+        Dim mobile = (9000000590L + n).ToString()
+        Exec("delete from points where p_lmcod = '" & code & "'",
+             "insert into loyaltymas (lm_cod, lm_nm, lm_mobile, lm_inactive, lm_ltyp) select '" & code & "', 'MEMBER " & code & "', '" & mobile & "', 0, 959 where not exists (select 1 from loyaltymas where lm_cod = '" & code & "')")
+        m.BillingToolStripMenuItem.PerformClick()
+        Dim b = m.MdiChildren.OfType(Of Billing)().Last()
+        TypeIn(b.TxtMob, mobile)
+        FigureTests.Save(FigureTests.Bill(b, "CASH", "L59A", qty).BtnPrint)
+        Return Scalar("select sh_no from salhead where sh_mobile = '" & mobile & "' order by sh_id desc")
+    End Function
+
+    <Fact>
+    Public Sub With_Same_day_Point_Redeem_No_Redeem_Point_takes_only_points_earned_before_today()
+        WithLoyalty(Sub(m)
+                        MemberBill(m, "L59R", 1, 2)
+                        Exec("insert into points (p_lmcod, p_dt, p_billno, p_brcod, p_pointamt, p_trn) values ('L59R', '" & Format(m_Date.AddDays(-1), "yyyy-MM-dd") & "', 'L59OLD', 'HO', 40, 1)")
+                        Dim f = OpenFrom(Of Redeem)(m.RedeemPointToolStripMenuItem)
+                        Assert.False(TypeIn(f.TxtMobile, "9000000591"))
+                        Assert.Equal(40.0, Val(f.LblBalance.Text))
+                        f.TxtRc.Text = "R01"
+                        f.TxtAmt.Text = "50"
+                        Click(f.BtnSave)
+                        Assert.StartsWith("Error Points more than balance", Ui.LastMessage())
+                        f.TxtAmt.Text = "40"
+                        Click(f.BtnSave)
+                        Assert.StartsWith("Redeem No. ", Ui.LastMessage())
+                        Dim b = m.MdiChildren.OfType(Of Billing)().Last()
+                        TypeIn(b.TxtMob, "9000000591")
+                        Assert.Equal(0.0, Val(b.lblPoints.Text))
+                    End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub A_cancelled_members_bill_leaves_the_Loyalty_Summary()
+        WithLoyalty(Sub(m)
+                        Dim no = MemberBill(m, "L59C", 2, 2)
+                        Dim c = OpenFrom(Of Billcancel)(m.BillCancelToolStripMenuItem)
+                        Assert.False(TypeIn(c.TxtBillno, no))
+                        Ui.AnswerYes = True
+                        Try
+                            c.BtnCancelOk.PerformClick()
+                        Finally
+                            Ui.AnswerYes = False
+                        End Try
+                        Dim f = OpenFrom(Of LoyaltySummary)(m.LoyaltySumaryToolStripMenuItem)
+                        f.BtnOk.PerformClick()
+                        Dim r = CType(GridSource(f), DataTable).Select("Code = 'L59C'")(0)
+                        Assert.Equal({0.0, 0.0}, {CDbl(r("Points")), CDbl(r("Balance"))})
+                    End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub A_members_sales_return_pays_back_what_the_bill_took()
+        WithLoyalty(Sub(m)
+                        Dim no = MemberBill(m, "L59S", 3, 3)
+                        Dim c = OpenFrom(Of CreditNote)(m.SalesReturnToolStripMenuItem)
+                        TypeIn(c.TxtCrCode, "CASH")
+                        c.TxtRc.Text = "R01"
+                        c.txtorderno.Text = no
+                        c.BtnSrt.PerformClick()
+                        Assert.Equal(50.92, Val(c.LblNet.Text))
+                        FigureTests.Save(c.BtnPrint)
+                        Dim v = Rows("select round(sum(case when le_tc = '2' then le_amt end)::numeric, 2), round(sum(case when le_tc = '1' then le_amt end)::numeric, 2) from ledger " &
+                                     "where le_vtyp = '07' and le_rn = (select sh_no from srethead where sh_ordno = '" & no & "' order by sh_id desc limit 1)")(0)
+                        Assert.Equal({50.92, 50.92}, {CDbl(v(0)), CDbl(v(1))})
+                    End Sub)
+    End Sub
 End Class

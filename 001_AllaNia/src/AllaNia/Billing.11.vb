@@ -1298,8 +1298,9 @@ Nxtd:
     End Sub
 
     ''' <summary>
-    ''' Builds SpDt from the bill grid. The 28 values below map to the 28 columns by position, so
-    ''' the two lists must stay in the same order. Grid columns 24 and 25 are not carried over.
+    ''' Builds SpDt from the bill grid. The 31 values below map to the 31 columns by position, so
+    ''' the two lists must stay in the same order. Grid columns 24, 25, 32 and 33 are not carried
+    ''' over; column 34, the line's loyalty %, goes as TRD_PROMODISPER, which a sales return gives back.
     ''' </summary>
     Private Sub SetGrid()
         SpDt = New DataTable
@@ -1334,6 +1335,7 @@ Nxtd:
         SpDt.Columns.Add(New DataColumn("TRD_JOBID", GetType(String)))
         SpDt.Columns.Add(New DataColumn("TRD_REM2", GetType(String)))
         SpDt.Columns.Add(New DataColumn("TRD_REM3", GetType(String)))
+        SpDt.Columns.Add(New DataColumn("TRD_PROMODISPER", GetType(String)))
 
         ' Row 0 is the header row. Lines with a blank column 1 are dropped.
         For S As Integer = 1 To KtFlex1.Rows - 1
@@ -1370,7 +1372,8 @@ Nxtd:
                               rnull(KtFlex1.TextMatrix(S, 28)),
                               rnull(KtFlex1.TextMatrix(S, 29)),
                               RnullS(KtFlex1.TextMatrix(S, 30)),
-                              RnullS(KtFlex1.TextMatrix(S, 31)))
+                              RnullS(KtFlex1.TextMatrix(S, 31)),
+                              rnull(KtFlex1.TextMatrix(S, 34)))
 
             End If
         Next

@@ -1,7 +1,8 @@
 Namespace allaNia
 ''' <summary>
 ''' Loyalty > Redeem Point: a loyalty member (by mobile or code) redeems points. The member's
-''' balance is read from the loyalty summary (fvRptLoyaltySummary); the redemption is saved by
+''' balance is read from the loyalty summary (fvRptLoyaltySummary), less the points earned today when
+''' Same day Point Redeem is off; the redemption is saved by
 ''' fsUpdateRedeem, whose number a bill then takes in its Redeem box.
 ''' </summary>
 Public Class Redeem
@@ -12,9 +13,12 @@ Public Class Redeem
     Dim Repdatafn As New ClassSalesManFn
     Dim Balance As Double
     Dim Refused As String
+    Dim Sysc As New Classsetmas
+    Dim syscFn As New ClasssetmasFn
 
     Private Sub Redeem_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Srv.Url = m_URL
+        syscFn.GET_SETTINGS(Sysc, Srv)
         ClearAll()
     End Sub
 
@@ -51,12 +55,20 @@ Public Class Redeem
             Exit Sub
         End If
         LblName.Text = Csrdata.LmNm
-        Balance = 0
-        For Each Dr As DataRow In Srv.fvRptLoyaltySummary(m_Constring, Format(m_Date, "yyyy-MM-dd")).Tables(0).Rows
-            If Trim(RnullS(Dr("Code"))) = Trim(Csrdata.LmCode) Then Balance = rnull(Dr("Balance"))
-        Next
+        Balance = MemberPoints(m_Date, "Balance")
+        ' With Same day Point Redeem off (File > Settings), the points earned today are left out, as
+        ' Billing leaves them out of its points figure.
+        If Sysc.SamedayRedeem = 0 Then Balance = Balance - (MemberPoints(m_Date, "Points") - MemberPoints(m_Date.AddDays(-1), "Points"))
         LblBalance.Text = TransformN(Balance, 12, m_IDecpos, True, "")
     End Sub
+
+    ''' <summary>The member's Points (earned) or Balance in the loyalty summary up to Dt.</summary>
+    Private Function MemberPoints(ByVal Dt As Date, ByVal Col As String) As Double
+        For Each Dr As DataRow In Srv.fvRptLoyaltySummary(m_Constring, Format(Dt, "yyyy-MM-dd")).Tables(0).Rows
+            If Trim(RnullS(Dr("Code"))) = Trim(Csrdata.LmCode) Then Return rnull(Dr(Col))
+        Next
+        Return 0
+    End Function
 
     Private Sub TxtRc_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtRc.Validating
         If Len(Trim(TxtRc.Text)) = 0 Then Exit Sub

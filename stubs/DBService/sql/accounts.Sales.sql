@@ -116,6 +116,7 @@ create table saldet (
     sd_combopmid bigint,
     sd_dcsdid bigint,
     sd_jobid bigint,
+    sd_promodisper float8,
     sd_entry bigint default nextval('stock_entry')
 );
 
