@@ -263,7 +263,7 @@ Public Class SalesJobTests
                    Dim m = T2.Admin()
                    Dim Srv As New DBService.DBService With {.Url = m_URL}
                    For Each s In {"insert into loyaltymas (lm_cod, lm_nm, lm_mobile, lm_inactive) select 'S2L1', 'S2 MEMBER', '9000000216', 0 where not exists (select 1 from loyaltymas where lm_cod = 'S2L1')",
-                                  "insert into points (p_lmcod, p_dt, p_billno, p_brcod, p_pointamt, p_trn) values ('S2L1', now(), 'S2EARN', 'HO', 100, 1)"}
+                                  "insert into points (p_lmcod, p_dt, p_billno, p_brcod, p_pointamt, p_trn) values ('S2L1', now() - interval '1 day', 'S2EARN', 'HO', 100, 1)"}
                        Assert.True(Srv.fbUPDAquery(m_Constring, s, "", ""), s)
                    Next
                    Dim before = CDbl(Screens.Scalar("select sum(p_pointamt * p_trn) from points where p_lmcod = 'S2L1'"))
