@@ -1,7 +1,7 @@
 Imports allaNia
 
-''' <summary>Screens that ended or locked the program, and entry that landed on the wrong line (issue 53),
-''' each run as a user does it. Codes start with X53.</summary>
+''' <summary>Screens that ended or locked the program, and entry that landed on the wrong line (issues 53 and 58),
+''' each run as a user does it. Codes start with X53 or X58.</summary>
 Public Class ScreenLockTests
     ''' <summary>Picks the first row of the next search list to show, with Enter on the list.</summary>
     Private Shared Sub PickWhenShown()
@@ -153,6 +153,70 @@ Public Class ScreenLockTests
                    Assert.Null(Ui.Open(Of Search_FrmNew)())
                    Assert.Equal(ac, Trim(b.TxtCrCode.Text))
                    CloseAll()
+               End Sub)
+    End Sub
+
+    ''' <summary>Leaves box with a wrong value twice, as Mono validates it again whenever the window is activated (under a
+    ''' window manager, each time the message closes): the message shows once and the box keeps the focus; then the
+    ''' right value (when given) is taken, and the screen's exit button closes it.</summary>
+    Private Shared Sub RefusedOnce(box As Control, wrong As String, message As String, right As String, exitButton As Control)
+        Dim n = Ui.Messages.Count
+        Assert.True(TypeIn(box, wrong))
+        Assert.Equal(message, Ui.LastMessage())
+        Assert.True(Leave(box))
+        Assert.Equal(n + 1, Ui.Messages.Count)
+        If right IsNot Nothing Then Assert.False(TypeIn(box, right))
+        Dim f = box.FindForm()
+        Click(exitButton)
+        Assert.True(f.IsDisposed)
+    End Sub
+
+    ''' <summary>Issue 58: a wrong number in Bill Cancel, Transfer Cancel and GRN Cancel came back after every OK.</summary>
+    <Fact>
+    Public Sub A_wrong_number_in_Bill_Transfer_and_GRN_Cancel_is_told_once_and_Exit_leaves()
+        Ui.Run(Sub()
+                   Dim m = T2.Admin()
+                   Dim b = OpenFrom(Of Billcancel)(m.BillCancelToolStripMenuItem)
+                   RefusedOnce(b.TxtBillno, "X58", "Bill not found", Nothing, b.btnexit)
+                   Dim t = OpenFrom(Of Tfrcancel)(m.TransferCancelToolStripMenuItem)
+                   RefusedOnce(t.TxtBillno, "X58", "Transfer not found", Nothing, t.btnexit)
+                   Dim g = OpenFrom(Of GRNCancel)(m.GrnCancel)
+                   RefusedOnce(g.TxtGrn, "58058", "Invalid Grn No.", Nothing, g.BtnClose)
+               End Sub)
+    End Sub
+
+    ''' <summary>Issue 58: the other lookups that showed their message inside Validating; the branch boxes typed into by
+    ''' a user tied to no branch (X58ALL, with ADMIN's rights and password).</summary>
+    <Fact>
+    Public Sub A_wrong_bill_branch_or_product_code_is_told_once_and_can_be_corrected_or_left()
+        Ui.Run(Sub()
+                   Ui.OpenLogin().Close()
+                   Exec("insert into tbluser (usr_scode, usr_susername, usr_spassword, usr_typ, usr_sbrcode, usr_backdays, usr_editrate, usr_editvoucher, usr_showcost) select '58', 'X58ALL', usr_spassword, 0, '', 0, 1, 1, 1 from tbluser where usr_susername = 'ADMIN' and not exists (select 1 from tbluser where usr_susername = 'X58ALL')")
+                   Dim m = Ui.Login("X58ALL", "admin")
+                   Dim bc = OpenFrom(Of Billcopy)(m.BillCopyToolStripMenuItem)
+                   RefusedOnce(bc.TxtBillno, "X58", "Bill not found", Nothing, bc.btnexit)
+                   Dim tc = OpenFrom(Of Tfrcopy)(m.TransferCopyToolStripMenuItem)
+                   RefusedOnce(tc.TxtBillno, "X58", "Transfer not found", Nothing, tc.btnexit)
+                   Dim i = OpenFrom(Of IndentDeletion)(m.IndentDel)
+                   RefusedOnce(i.txtBranch, "X58", "Invalid Branch", "HO", i.BtnClose)
+                   Dim l = OpenFrom(Of LPODeletion)(m.PendingOrderDeletionToolStripMenuItem)
+                   RefusedOnce(l.txtBranch, "X58", "Invalid Branch", "HO", l.BtnClose)
+                   Dim mi = OpenFrom(Of Minus)(m.MinusAdjustmentToolStripMenuItem)
+                   RefusedOnce(mi.txtBranch, "X58", "Invalid Branch", "HO", mi.BtnClose)
+                   Dim s = OpenFrom(Of StockEntry)(m.PDTConversionToolStripMenuItem)
+                   RefusedOnce(s.txtBranch, "X58", "Invalid Branch", "HO", s.BtnClose)
+                   Dim tr = OpenFrom(Of Tracking)(m.PurchaseApprovalToolStripMenuItem)
+                   RefusedOnce(tr.txtBranch, "X58", "Invalid Branch", "HO", tr.BtnClose)
+                   Dim g = OpenFrom(Of GRNCancel)(m.GrnCancel)
+                   RefusedOnce(g.txtBranch, "X58", "Invalid Branch", "HO", g.BtnClose)
+                   Dim p = OpenFrom(Of PackChange)(m.PackChangeToolStripMenuItem)
+                   RefusedOnce(p.txtBranch, "X58", "Invalid Branch", "HO", p.BtnClose)
+                   p = OpenFrom(Of PackChange)(m.PackChangeToolStripMenuItem)
+                   RefusedOnce(p.TxtPc, "X58NONE", "Invalid Product", Nothing, p.BtnClose)
+                   Dim gs = OpenFrom(Of GlobalStock)(m.FirmwiseStock)
+                   RefusedOnce(gs.TxtPc, "X58NONE", "Invalid Product", Nothing, gs.BtnClose)
+                   Dim c = OpenFrom(Of CombopackNew)(m.ComboPackEntryToolStripMenuItem)
+                   RefusedOnce(c.TxtCode, "X58NONE", "Not a Combo Item", Nothing, c.BtnClose)
                End Sub)
     End Sub
 End Class

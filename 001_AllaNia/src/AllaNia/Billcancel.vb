@@ -6,6 +6,7 @@ Namespace allaNia
 Public Class Billcancel
     Dim Billdata As New ClassBilling
     Dim BilldataFn As New ClassBillingFn
+    Dim Refused As String
 
     Private Sub Billcancel_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         TxtBrcod.Text = m_DefaultBranch
@@ -14,6 +15,11 @@ Public Class Billcancel
             TxtBrcod.ReadOnly = True
         End If
         ClearAll()
+    End Sub
+
+    Private Sub Billcancel_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        ' The number box's refusal, which Mono checks again on closing, does not keep the screen open.
+        e.Cancel = False
     End Sub
 
     Private Sub ClearAll()
@@ -26,15 +32,22 @@ Public Class Billcancel
     End Sub
 
     Private Sub TxtBillno_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtBillno.Validating
-        If Len(Trim(TxtBillno.Text)) = 0 Then Exit Sub
+        If ActiveControl Is btnexit Then Exit Sub
+        If Len(Trim(TxtBillno.Text)) = 0 Then Refused = "" : Exit Sub
+        ' Mono validates the box again whenever the main window is activated, as when the message below
+        ' closes: a bill number already refused is refused again without another message until the
+        ' box is left (the type or branch may then change).
+        If Trim(TxtBillno.Text) = Refused Then e.Cancel = True : Exit Sub
         Billdata.Billno = Trim(TxtBillno.Text)
         Billdata.Billtype = Trim(Str(CmbCtype.SelectedIndex + 1))
         BilldataFn.GetBillHead(Billdata, Trim(TxtBrcod.Text))
         If Billdata.BillExists = True Then
+            Refused = ""
             LblBdate.Text = Format(Billdata.BillDate, "dd/MM/yyyy")
             LblParty.Text = Trim(Billdata.Crcode & " " & Billdata.Cuname)
             LblAmt.Text = TransformN(Billdata.Netamt, 12, m_IDecpos, True, "")
         Else
+            Refused = Trim(TxtBillno.Text)
             MsgBox("Bill not found")
             LblBdate.Text = "" : LblParty.Text = "" : LblAmt.Text = ""
             e.Cancel = True

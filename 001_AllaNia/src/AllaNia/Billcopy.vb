@@ -7,6 +7,7 @@ Public Class Billcopy
     Dim Billdata As New ClassBilling
     Dim BilldataFn As New ClassBillingFn
     Dim Ada As New DataTable
+    Dim Refused As String
 
     Private Sub Billcopy_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         TxtBrcod.Text = m_DefaultBranch
@@ -19,14 +20,26 @@ Public Class Billcopy
         LblBdate.Text = "" : LblParty.Text = "" : LblAmt.Text = ""
     End Sub
 
+    Private Sub Billcopy_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        ' The number box's refusal, which Mono checks again on closing, does not keep the screen open.
+        e.Cancel = False
+    End Sub
+
     Private Sub TxtBillno_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtBillno.Validating
-        If Len(Trim(TxtBillno.Text)) = 0 Then Exit Sub
+        If ActiveControl Is btnexit Then Exit Sub
+        If Len(Trim(TxtBillno.Text)) = 0 Then Refused = "" : Exit Sub
+        ' Mono validates the box again whenever the main window is activated, as when the message below
+        ' closes: a bill number already refused is refused again without another message until the
+        ' box is left (the type or branch may then change).
+        If Trim(TxtBillno.Text) = Refused Then e.Cancel = True : Exit Sub
         Ada = BilldataFn.RPT_BILL(Trim(TxtBillno.Text), Trim(TxtBrcod.Text), CmbCtype.SelectedIndex + 1)
         If Ada.Rows.Count > 0 Then
+            Refused = ""
             LblBdate.Text = Format(Ada.Rows(0)("sh_dt"), "dd/MM/yyyy")
             LblParty.Text = Trim(RnullS(Ada.Rows(0)("sh_cucod")) & " " & RnullS(Ada.Rows(0)("sh_name")))
             LblAmt.Text = TransformN(rnull(Ada.Rows(0)("sh_net")), 12, m_IDecpos, True, "")
         Else
+            Refused = Trim(TxtBillno.Text)
             MsgBox("Bill not found")
             LblBdate.Text = "" : LblParty.Text = "" : LblAmt.Text = ""
             e.Cancel = True

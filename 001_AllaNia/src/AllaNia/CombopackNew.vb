@@ -9,6 +9,7 @@ Public Class CombopackNew
     Dim Prodata As New ClassProduct
     Dim Prodatafn As New ClassProductFn
     Dim ItemDt As DataTable
+    Dim Refused As String
 
     Private Sub CombopackNew_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
@@ -78,9 +79,13 @@ Public Class CombopackNew
     Private Sub TxtCode_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtCode.Validating
         If ActiveControl Is BtnClose Then Exit Sub
         If Len(Trim(TxtCode.Text)) = 0 Then e.Cancel = True : Exit Sub
+        ' Mono validates the box again whenever the main window is activated, as when the message below
+        ' closes: a code already refused is refused again without another message.
+        If Trim(TxtCode.Text) = Refused Then e.Cancel = True : Exit Sub
         TxtCode.Text = Trim(Prodatafn.GetBarcode(Trim(TxtCode.Text), 0, m_BranchCode, ""))
         Prodatafn.GetProMas(Trim(TxtCode.Text), Prodata)
         If Not Prodata.CPM_EXIST Or Prodata.CPm_Inv <> 2 Then
+            Refused = Trim(TxtCode.Text)
             MsgBox("Not a Combo Item")
             e.Cancel = True
             Exit Sub

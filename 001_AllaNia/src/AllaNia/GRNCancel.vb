@@ -9,6 +9,8 @@ Public Class GRNCancel
     Private Brdata As New ClassBrmas
     Private BrdataFn As New ClassBrmasFn
     Private Srv As New DBService.DBService
+    Private RefusedBranch As String
+    Private Refused As String
 
     Private Sub GRNCancel_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Srv.Url = m_URL
@@ -36,8 +38,12 @@ Public Class GRNCancel
 
     Private Sub txtBranch_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtBranch.Validating
         If ActiveControl Is BtnClose Then Exit Sub
+        ' Mono validates the box again whenever the main window is activated, as when the message below
+        ' closes: a branch already refused (an empty one too) is refused again without another message.
+        If RefusedBranch IsNot Nothing AndAlso Trim(txtBranch.Text) = RefusedBranch Then e.Cancel = True : Exit Sub
         BrdataFn.GetBrmas(Trim(txtBranch.Text), Brdata, Srv)
         If Brdata.BrExists = False Then
+            RefusedBranch = Trim(txtBranch.Text)
             MsgBox("Invalid Branch")
             e.Cancel = True
             Exit Sub
@@ -46,14 +52,20 @@ Public Class GRNCancel
     End Sub
 
     Private Sub TxtGrn_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtGrn.Validating
-        If ActiveControl Is BtnClose Or Len(Trim(TxtGrn.Text)) = 0 Then Exit Sub
+        If ActiveControl Is BtnClose Or Len(Trim(TxtGrn.Text)) = 0 Then Refused = "" : Exit Sub
+        ' Mono validates the box again whenever the main window is activated, as when the message below
+        ' closes: a number already refused is refused again without another message until the
+        ' box is left (the branch may then change).
+        If Trim(TxtGrn.Text) = Refused Then e.Cancel = True : Exit Sub
         ClearAll()
         RctdataFn.Getgrnhead(Trim(TxtGrn.Text), Trim(txtBranch.Text), RctData)
         If Not RctData.GrnExists Then
+            Refused = Trim(TxtGrn.Text)
             MsgBox("Invalid Grn No.")
             e.Cancel = True
             Exit Sub
         End If
+        Refused = ""
         LblSupplier.Text = RctData.TrhSupnm
         LblBillNo.Text = RctData.Trhbillno
         LblBillDate.Text = Format(RctData.Trhbilldt, "dd/MM/yyyy")
@@ -76,6 +88,11 @@ Public Class GRNCancel
 
     Private Sub BtnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnClose.Click
         Me.Close()
+    End Sub
+
+    Private Sub GRNCancel_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        ' A branch or number box's refusal, which Mono checks again on closing, does not keep the screen open.
+        e.Cancel = False
     End Sub
 
     Private Sub GRNCancel_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown

@@ -8,6 +8,7 @@ Public Class GlobalStock
     Private ProDataFn As New ClassProductFn
     Private Srv As New DBService.DBService
     Private StockDt As New DataTable
+    Private Refused As String
 
     Private Sub GlobalStock_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Srv.Url = m_URL
@@ -19,8 +20,12 @@ Public Class GlobalStock
 
     Private Sub TxtPc_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtPc.Validating
         If ActiveControl Is BtnClose Or Len(Trim(TxtPc.Text)) = 0 Then Exit Sub
+        ' Mono validates the box again whenever the main window is activated, as when the message below
+        ' closes: a product already refused is refused again without another message.
+        If Trim(TxtPc.Text) = Refused Then e.Cancel = True : Exit Sub
         ProDataFn.GetProMas(Trim(TxtPc.Text), ProData)
         If Not ProData.CPM_EXIST Then
+            Refused = Trim(TxtPc.Text)
             MsgBox("Invalid Product")
             e.Cancel = True
             Exit Sub
@@ -79,6 +84,11 @@ Public Class GlobalStock
 
     Private Sub BtnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnClose.Click
         Me.Close()
+    End Sub
+
+    Private Sub GlobalStock_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        ' The product box's refusal, which Mono checks again on closing, does not keep the screen open.
+        e.Cancel = False
     End Sub
 
     Private Sub GlobalStock_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown

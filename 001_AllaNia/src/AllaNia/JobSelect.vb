@@ -23,6 +23,11 @@ Public Class JobSelect
         End Try
     End Sub
 
+    Private Sub JobSelect_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        ' The job box's refusal, which Mono checks again on closing, does not keep the screen open.
+        e.Cancel = False
+    End Sub
+
     Private Sub TxtJob_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TxtJob.KeyDown
         If e.KeyCode = Keys.F3 Then
             m_srchJOBMAS(TxtJob, "isnull(jm_flg,'')=''")
@@ -30,7 +35,7 @@ Public Class JobSelect
     End Sub
 
     Private Sub TxtJob_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtJob.Validating
-        If Len(Trim(TxtJob.Text)) = 0 Then Exit Sub
+        If ActiveControl Is btnexit Or Len(Trim(TxtJob.Text)) = 0 Then Exit Sub
         JOBDataFn.GetJobmas(Trim(TxtJob.Text), Trim(TxtBrcod.Text), JOBData)
         If Not JOBData.JmExists Then
             MsgBox("Invalid Job No")

@@ -9,6 +9,8 @@ Public Class PackChange
     Private Brdata As New ClassBrmas
     Private BrdataFn As New ClassBrmasFn
     Private Srv As New DBService.DBService
+    Private RefusedBranch As String
+    Private Refused As String
 
     Private Sub PackChange_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Srv.Url = m_URL
@@ -27,8 +29,12 @@ Public Class PackChange
 
     Private Sub txtBranch_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtBranch.Validating
         If ActiveControl Is BtnClose Then Exit Sub
+        ' Mono validates the box again whenever the main window is activated, as when the message below
+        ' closes: a branch already refused (an empty one too) is refused again without another message.
+        If RefusedBranch IsNot Nothing AndAlso Trim(txtBranch.Text) = RefusedBranch Then e.Cancel = True : Exit Sub
         BrdataFn.GetBrmas(Trim(txtBranch.Text), Brdata, Srv)
         If Brdata.BrExists = False Then
+            RefusedBranch = Trim(txtBranch.Text)
             MsgBox("Invalid Branch")
             e.Cancel = True
             Exit Sub
@@ -42,8 +48,12 @@ Public Class PackChange
 
     Private Sub TxtPc_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtPc.Validating
         If ActiveControl Is BtnClose Or Len(Trim(TxtPc.Text)) = 0 Then Exit Sub
+        ' Mono validates the box again whenever the main window is activated, as when the message below
+        ' closes: a product already refused is refused again without another message.
+        If Trim(TxtPc.Text) = Refused Then e.Cancel = True : Exit Sub
         ProDataFn.GetProMas(Trim(TxtPc.Text), ProData)
         If Not ProData.CPM_EXIST Then
+            Refused = Trim(TxtPc.Text)
             MsgBox("Invalid Product")
             e.Cancel = True
             Exit Sub
@@ -73,6 +83,11 @@ Public Class PackChange
 
     Private Sub BtnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnClose.Click
         Me.Close()
+    End Sub
+
+    Private Sub PackChange_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        ' A branch or product box's refusal, which Mono checks again on closing, does not keep the screen open.
+        e.Cancel = False
     End Sub
 
     Private Sub PackChange_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown

@@ -8,6 +8,7 @@ Public Class Tracking
     Private Brdata As New ClassBrmas
     Private BrdataFn As New ClassBrmasFn
     Private Srv As New DBService.DBService
+    Private Refused As String
     Private GrnDt As New DataTable
 
     Private Sub Tracking_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -30,8 +31,12 @@ Public Class Tracking
 
     Private Sub txtBranch_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtBranch.Validating
         If ActiveControl Is BtnClose Then Exit Sub
+        ' Mono validates the box again whenever the main window is activated, as when the message below
+        ' closes: a branch already refused (an empty one too) is refused again without another message.
+        If Refused IsNot Nothing AndAlso Trim(txtBranch.Text) = Refused Then e.Cancel = True : Exit Sub
         BrdataFn.GetBrmas(Trim(txtBranch.Text), Brdata, Srv)
         If Brdata.BrExists = False Then
+            Refused = Trim(txtBranch.Text)
             MsgBox("Invalid Branch")
             e.Cancel = True
             Exit Sub
@@ -83,6 +88,11 @@ Public Class Tracking
 
     Private Sub BtnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnClose.Click
         Me.Close()
+    End Sub
+
+    Private Sub Tracking_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        ' The branch box's refusal, which Mono checks again on closing, does not keep the screen open.
+        e.Cancel = False
     End Sub
 
     Private Sub Tracking_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
