@@ -47,6 +47,20 @@ Public Class FigureTests
         Return b
     End Function
 
+    ''' <summary>Cancels bill no through Bill Cancel, its question answered Yes; the screen is left open.</summary>
+    Friend Shared Function CancelBill(m As Mainform, no As String) As Billcancel
+        Dim c = OpenFrom(Of Billcancel)(m.BillCancelToolStripMenuItem)
+        Assert.False(TypeIn(c.TxtBillno, no))
+        Ui.AnswerYes = True
+        Try
+            c.BtnCancelOk.PerformClick()
+        Finally
+            Ui.AnswerYes = False
+        End Try
+        Assert.Equal("Bill Cancelled", Ui.LastMessage())
+        Return c
+    End Function
+
     Friend Shared Sub Close()
         Ui.CloseModalForms = True
         Try

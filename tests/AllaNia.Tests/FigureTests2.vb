@@ -66,15 +66,7 @@ Public Class FigureTests2
                    Bill(b, "", "C001", "F54C", 3)
                    FigureTests.Save(b.BtnPrint)
                    Dim no = LastBill("F54C")
-                   Dim c = OpenFrom(Of Billcancel)(m.BillCancelToolStripMenuItem)
-                   Assert.False(TypeIn(c.TxtBillno, no))
-                   Ui.AnswerYes = True
-                   Try
-                       c.BtnCancelOk.PerformClick()
-                   Finally
-                       Ui.AnswerYes = False
-                   End Try
-                   Assert.Equal("Bill Cancelled", Ui.LastMessage())
+                   FigureTests.CancelBill(m, no)
                    Dim f = OpenFrom(Of SalesRegisterNew)(m.SalesRegisterToolStripMenuItem1)
                    f.DtpFr.Value = m_Date
                    f.DtPto.Value = m_Date

@@ -129,14 +129,7 @@ Public Class LoyaltyTests
     Public Sub A_cancelled_members_bill_leaves_the_Loyalty_Summary()
         WithLoyalty(Sub(m)
                         Dim no = MemberBill(m, "L59C", 2, 2)
-                        Dim c = OpenFrom(Of Billcancel)(m.BillCancelToolStripMenuItem)
-                        Assert.False(TypeIn(c.TxtBillno, no))
-                        Ui.AnswerYes = True
-                        Try
-                            c.BtnCancelOk.PerformClick()
-                        Finally
-                            Ui.AnswerYes = False
-                        End Try
+                        FigureTests.CancelBill(m, no)
                         Dim f = OpenFrom(Of LoyaltySummary)(m.LoyaltySumaryToolStripMenuItem)
                         f.BtnOk.PerformClick()
                         Dim r = CType(GridSource(f), DataTable).Select("Code = 'L59C'")(0)

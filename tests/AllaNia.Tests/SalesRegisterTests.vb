@@ -179,16 +179,7 @@ Public Class SalesRegisterTests
         Ui.Run(Sub()
                    Dim m = Admin()
                    Dim no = Trim(CStr(Bill(m, 0, "C001", 2)("sh_no")))
-                   Dim c = OpenFrom(Of Billcancel)(m.BillCancelToolStripMenuItem)
-                   Assert.False(TypeIn(c.TxtBillno, no))
-                   Ui.AnswerYes = True
-                   Try
-                       c.BtnCancelOk.PerformClick()
-                   Finally
-                       Ui.AnswerYes = False
-                   End Try
-                   Assert.Equal("Bill Cancelled", Ui.LastMessage())
-                   c.Close()
+                   FigureTests.CancelBill(m, no).Close()
                    Dim f = OpenFrom(Of CancelledReport)(m.CancelledBillsToolStripMenuItem)
                    ShowDay(f.DtpFr, f.DtPto, f.BtnOk)
                    Assert.Contains(Shown(f), Function(x) x.Contains("|" & no & "|") AndAlso x.Contains("|20|"))
