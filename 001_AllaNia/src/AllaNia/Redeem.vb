@@ -55,16 +55,17 @@ Public Class Redeem
             Exit Sub
         End If
         LblName.Text = Csrdata.LmNm
-        Balance = MemberPoints(m_Date, "Balance")
+        Dim Upto As DataTable = Srv.fvRptLoyaltySummary(m_Constring, Format(m_Date, "yyyy-MM-dd")).Tables(0)
+        Balance = MemberPoints(Upto, "Balance")
         ' With Same day Point Redeem off (File > Settings), the points earned today are left out, as
         ' Billing leaves them out of its points figure.
-        If Sysc.SamedayRedeem = 0 Then Balance = Balance - (MemberPoints(m_Date, "Points") - MemberPoints(m_Date.AddDays(-1), "Points"))
+        If Sysc.SamedayRedeem = 0 Then Balance = Balance - (MemberPoints(Upto, "Points") - MemberPoints(Srv.fvRptLoyaltySummary(m_Constring, Format(m_Date.AddDays(-1), "yyyy-MM-dd")).Tables(0), "Points"))
         LblBalance.Text = TransformN(Balance, 12, m_IDecpos, True, "")
     End Sub
 
-    ''' <summary>The member's Points (earned) or Balance in the loyalty summary up to Dt.</summary>
-    Private Function MemberPoints(ByVal Dt As Date, ByVal Col As String) As Double
-        For Each Dr As DataRow In Srv.fvRptLoyaltySummary(m_Constring, Format(Dt, "yyyy-MM-dd")).Tables(0).Rows
+    ''' <summary>The member's Points (earned) or Balance in the loyalty summary Summary.</summary>
+    Private Function MemberPoints(ByVal Summary As DataTable, ByVal Col As String) As Double
+        For Each Dr As DataRow In Summary.Rows
             If Trim(RnullS(Dr("Code"))) = Trim(Csrdata.LmCode) Then Return rnull(Dr(Col))
         Next
         Return 0
