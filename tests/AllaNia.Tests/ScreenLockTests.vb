@@ -158,14 +158,20 @@ Public Class ScreenLockTests
 
     ''' <summary>Leaves box with a wrong value twice, as Mono validates it again whenever the window is activated (under a
     ''' window manager, each time the message closes): the message shows once and the box keeps the focus; then the
-    ''' right value (when given) is taken, and the screen's exit button closes it.</summary>
+    ''' right value (when given) is taken and the wrong one, typed again, is told once more (issue 62); and the screen's
+    ''' exit button closes it.</summary>
     Private Shared Sub RefusedOnce(box As Control, wrong As String, message As String, right As String, exitButton As Control)
         Dim n = Ui.Messages.Count
         Assert.True(TypeIn(box, wrong))
         Assert.Equal(message, Ui.LastMessage())
         Assert.True(Leave(box))
         Assert.Equal(n + 1, Ui.Messages.Count)
-        If right IsNot Nothing Then Assert.False(TypeIn(box, right))
+        If right IsNot Nothing Then
+            Assert.False(TypeIn(box, right))
+            Assert.True(TypeIn(box, wrong))
+            Assert.True(Leave(box))
+            Assert.Equal(n + 2, Ui.Messages.Count)
+        End If
         Dim f = box.FindForm()
         Click(exitButton)
         Assert.True(f.IsDisposed)
@@ -185,7 +191,7 @@ Public Class ScreenLockTests
                End Sub)
     End Sub
 
-    ''' <summary>Issue 58: the other lookups that showed their message inside Validating; the branch boxes typed into by
+    ''' <summary>Issues 58 and 62: the other lookups that showed their message inside Validating; the branch boxes typed into by
     ''' a user tied to no branch (X58ALL, with ADMIN's rights and password).</summary>
     <Fact>
     Public Sub A_wrong_bill_branch_or_product_code_is_told_once_and_can_be_corrected_or_left()
@@ -193,6 +199,7 @@ Public Class ScreenLockTests
                    Ui.OpenLogin().Close()
                    Exec("insert into tbluser (usr_scode, usr_susername, usr_spassword, usr_typ, usr_sbrcode, usr_backdays, usr_editrate, usr_editvoucher, usr_showcost) select '58', 'X58ALL', usr_spassword, 0, '', 0, 1, 1, 1 from tbluser where usr_susername = 'ADMIN' and not exists (select 1 from tbluser where usr_susername = 'X58ALL')")
                    Dim m = Ui.Login("X58ALL", "admin")
+                   Exec("insert into promas (pm_cod, pm_nm, pm_un, pm_inv) select c, 'ITEM ' || c, 1, i from (values ('X62P', 0), ('X62C', 2)) v(c, i) where not exists (select 1 from promas where pm_cod = c)")
                    Dim bc = OpenFrom(Of Billcopy)(m.BillCopyToolStripMenuItem)
                    RefusedOnce(bc.TxtBillno, "X58", "Bill not found", Nothing, bc.btnexit)
                    Dim tc = OpenFrom(Of Tfrcopy)(m.TransferCopyToolStripMenuItem)
@@ -212,11 +219,11 @@ Public Class ScreenLockTests
                    Dim p = OpenFrom(Of PackChange)(m.PackChangeToolStripMenuItem)
                    RefusedOnce(p.txtBranch, "X58", "Invalid Branch", "HO", p.BtnClose)
                    p = OpenFrom(Of PackChange)(m.PackChangeToolStripMenuItem)
-                   RefusedOnce(p.TxtPc, "X58NONE", "Invalid Product", Nothing, p.BtnClose)
+                   RefusedOnce(p.TxtPc, "X58NONE", "Invalid Product", "X62P", p.BtnClose)
                    Dim gs = OpenFrom(Of GlobalStock)(m.FirmwiseStock)
-                   RefusedOnce(gs.TxtPc, "X58NONE", "Invalid Product", Nothing, gs.BtnClose)
+                   RefusedOnce(gs.TxtPc, "X58NONE", "Invalid Product", "X62P", gs.BtnClose)
                    Dim c = OpenFrom(Of CombopackNew)(m.ComboPackEntryToolStripMenuItem)
-                   RefusedOnce(c.TxtCode, "X58NONE", "Not a Combo Item", Nothing, c.BtnClose)
+                   RefusedOnce(c.TxtCode, "X58NONE", "Not a Combo Item", "X62C", c.BtnClose)
                End Sub)
     End Sub
 End Class

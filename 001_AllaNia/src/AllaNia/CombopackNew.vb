@@ -90,6 +90,7 @@ Public Class CombopackNew
             e.Cancel = True
             Exit Sub
         End If
+        Refused = ""
         ClearAll()
         LblName.Text = Prodata.CPM_NM
         Dim Dt As New DataTable

@@ -48,6 +48,7 @@ Public Class GRNCancel
             e.Cancel = True
             Exit Sub
         End If
+        RefusedBranch = Nothing
         LblBranch.Text = Brdata.Brnm
     End Sub
 

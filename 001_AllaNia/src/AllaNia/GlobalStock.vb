@@ -30,6 +30,7 @@ Public Class GlobalStock
             e.Cancel = True
             Exit Sub
         End If
+        Refused = ""
         LblProduct.Text = ProData.CPM_NM
     End Sub
 

@@ -61,6 +61,7 @@ Public Class LPODeletion
             e.Cancel = True
             Exit Sub
         End If
+        Refused = Nothing
         LblBranch.Text = Brdata.Brnm
         Get_Pending()
     End Sub

@@ -66,6 +66,7 @@ Public Class Minus
             e.Cancel = True
             Exit Sub
         End If
+        Refused = Nothing
         LblBranch.Text = Brdata.Brnm
         Get_Minus()
     End Sub

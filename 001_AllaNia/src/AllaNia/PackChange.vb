@@ -39,6 +39,7 @@ Public Class PackChange
             e.Cancel = True
             Exit Sub
         End If
+        RefusedBranch = Nothing
         LblBranch.Text = Brdata.Brnm
     End Sub
 
@@ -58,6 +59,7 @@ Public Class PackChange
             e.Cancel = True
             Exit Sub
         End If
+        Refused = ""
         LblProduct.Text = ProData.CPM_NM
         LblPack.Text = ProData.CPM_UN
     End Sub

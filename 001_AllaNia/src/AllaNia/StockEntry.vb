@@ -77,6 +77,7 @@ Public Class StockEntry
             e.Cancel = True
             Exit Sub
         End If
+        Refused = Nothing
         LblBranch.Text = Brdata.Brnm
     End Sub
 

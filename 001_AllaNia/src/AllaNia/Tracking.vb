@@ -41,6 +41,7 @@ Public Class Tracking
             e.Cancel = True
             Exit Sub
         End If
+        Refused = Nothing
         LblBranch.Text = Brdata.Brnm
     End Sub
 
