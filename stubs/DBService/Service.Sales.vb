@@ -746,7 +746,7 @@ Partial Public Class DBService
                     If Cod Is Nothing Then Return "Error Member not found"
                     lmcod = CStr(Cod)
                     Dim Rdt As Date = Date.ParseExact(Dt, "yyyy-MM-dd", CultureInfo.InvariantCulture)
-                    Dim Bal As Double = CDbl(Scalar(Cn, "select coalesce(sum(p_pointamt * p_trn), 0) - coalesce(sum(p_pointamt) filter (where p_trn = 1 and p_dt::date = @dt " &
+                    Dim Bal As Double = CDbl(Scalar(Cn, "select coalesce(sum(p_pointamt::numeric * p_trn), 0) - coalesce(sum(p_pointamt::numeric) filter (where p_trn = 1 and p_dt::date = @dt " &
                         "and (select coalesce(sy_samedayredeem, 0) from sysc limit 1) = 0), 0) from points where p_lmcod = @c", "c", lmcod, "dt", Rdt))
                     If Amt <= 0 OrElse Amt > Bal Then Return "Error Points more than balance " & Bal.ToString(CultureInfo.InvariantCulture)
                     Run(Cn, "lock table redeem in exclusive mode")

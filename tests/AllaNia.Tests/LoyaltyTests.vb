@@ -125,6 +125,28 @@ Public Class LoyaltyTests
                     End Sub)
     End Sub
 
+    ''' <summary>Issue 62: a balance whose float sum falls just under the figure shown (1,151.84 less 100 and 50).</summary>
+    <Fact>
+    Public Sub Redeem_Point_takes_the_whole_balance_it_shows()
+        WithLoyalty(Sub(m)
+                        MemberBill(m, "L62F", 4, 1)
+                        Dim d = Format(m_Date.AddDays(-1), "yyyy-MM-dd")
+                        Exec("insert into points (p_lmcod, p_dt, p_billno, p_brcod, p_pointamt, p_trn) values ('L62F', '" & d & "', 'L62OLD', 'HO', 1151.84, 1), " &
+                             "('L62F', '" & d & "', 'L62R1', 'HO', 100, -1), ('L62F', '" & d & "', 'L62R2', 'HO', 50, -1)")
+                        Dim f = OpenFrom(Of Redeem)(m.RedeemPointToolStripMenuItem)
+                        Assert.False(TypeIn(f.TxtMobile, "9000000594"))
+                        Assert.Equal(1001.84, Val(f.LblBalance.Text))
+                        f.TxtRc.Text = "R01"
+                        f.TxtAmt.Text = "1001.84"
+                        Click(f.BtnSave)
+                        Assert.StartsWith("Redeem No. ", Ui.LastMessage())
+                        Assert.False(TypeIn(f.TxtMobile, "9000000594"))
+                        f.TxtAmt.Text = "1"
+                        Click(f.BtnSave)
+                        Assert.Equal("Error Points more than balance 0", Ui.LastMessage())
+                    End Sub)
+    End Sub
+
     <Fact>
     Public Sub A_cancelled_members_bill_leaves_the_Loyalty_Summary()
         WithLoyalty(Sub(m)
