@@ -513,6 +513,7 @@ Partial Public Class DBService
         ' A sales return's line takes off the discount its screen reckoned from the bill's line, bill and loyalty %.
         Dim Idis As Double = If(Det = "sretdet", L.Num("TRD_DISAMT"), Math.Round(Totval * (L.Num("TRD_DIS") + Odis) / 100, Decpos))
         Dim Itax As Double = If(Ftyp = 2, 0, Math.Round((Totval - Idis) * Tax / 100, Decpos))
+        Itax = Math.Round(Itax / 2, Decpos) * 2 ' two halves rounded to the decimals, as a bill's line
         Dim Cess As Double = If(Ftyp = 2, 0, Math.Round((Totval - Idis) * L.Num("TRD_CESS") / 100, Decpos))
         Dim Stid As Long = CLng(L.Num("TRD_STID"))
         If Stid = 0 Then Stid = CLng(If(Scalar(Cn, "select st_id from stomas where st_cod = @pc and st_brcod = @br order by st_id limit 1", "pc", P("pm_cod"), "br", Brcod), 0L))
@@ -601,7 +602,7 @@ Partial Public Class DBService
     ''' Saves a sales return of CreditNote (Ts: a serialised ClassBilling; Orddet: its lines, rows of
     ''' TRD_* with TRD_SDID the bill line returned, its bill in Orderno), numbered by the branch's br_sretno: the
     ''' stock comes back into its stomas rows and the return is posted as a sales return voucher '07'
-    ''' (the products' return accounts debited with the lines' value, the GST accounts the bill credited with their tax, the party credited). The answer is the return's
+    ''' (the products' return accounts debited with the lines' value, the GST accounts the bill credited with their tax, the party credited with the net, the round-off taking the rest). The answer is the return's
     ''' number, or a text starting with Error.
     ''' </summary>
     Public Function fsUpdateSalesreturn(ByRef Ts As String, ByVal sCons As String, ByVal DT As String, ByVal Refdt As String, ByVal Usr As String, ByVal Decpos As Integer, ByVal acpro As String, ByVal acebasepro As String, ByVal Orddet As String, ByVal wusr As String, ByVal wpwd As String) As String
@@ -653,6 +654,13 @@ Partial Public Class DBService
                         AddLedger(Cn, "07", Vn, Sn, Rdt, Kv.Key, SalesAcid(Cn, Kv.Key), "1", Kv.Value, Srno, B.Text("Remark"), Rdt, Nothing, "", Nothing, "", "", Nothing, Brcod, Brid, B.Text("Rc"), Party, SalesAcid(Cn, Party))
                         Tot += Kv.Value
                     Next
+                    ' The party gets the screen's net; the round-off (COI) takes what the lines' posts leave, as on a bill.
+                    Dim Coi As Double = Math.Round(B.Num("Netamt") - Tot, Math.Max(Decpos, 0))
+                    If Coi <> 0 Then
+                        Sn += 1
+                        AddLedger(Cn, "07", Vn, Sn, Rdt, "COI", SalesAcid(Cn, "COI"), "1", Coi, Srno, B.Text("Remark"), Rdt, Nothing, "", Nothing, "", "", Nothing, Brcod, Brid, B.Text("Rc"), Party, SalesAcid(Cn, Party))
+                        Tot += Coi
+                    End If
                     Sn += 1
                     AddLedger(Cn, "07", Vn, Sn, Rdt, Party, SalesAcid(Cn, Party), "2", Tot, Srno, B.Text("Remark"), Rdt, Nothing, "", Nothing, "", "", Nothing, Brcod, Brid, B.Text("Rc"), "", Nothing)
                     Tr.Commit()

@@ -120,23 +120,27 @@ Public Class FigureTests2
     Public Sub A_sales_returns_GST_leaves_the_GST_accounts()
         Ui.Run(Sub()
                    Dim m = Admin()
-                   Product("F54T", 42, 28, 30)
+                   ' 48.75 at 28 % is 13.65 of tax: halves of 6.825, each rounded on the bill (issue 62).
+                   Product("F62T", 48.75, 28, 30)
                    Account("F54CGST", "F54 CGST OUTPUT", "CUL")
                    Account("F54SGST", "F54 SGST OUTPUT", "CUL")
                    Exec("insert into ptxmas (tx_per, tx_nm, tx_cgstac, tx_sgstac) values (28, 'GST 28', 'F54CGST', 'F54SGST') on conflict (tx_per) do update set tx_cgstac = 'F54CGST', tx_sgstac = 'F54SGST'")
                    Dim b = Billing(m)
-                   Bill(b, "", "C001", "F54T", 2)
+                   Bill(b, "", "C001", "F62T", 1)
                    FigureTests.Save(b.BtnPrint)
                    Dim c = OpenFrom(Of CreditNote)(m.SalesReturnToolStripMenuItem)
                    TypeIn(c.TxtCrCode, "C001")
-                   c.txtorderno.Text = LastBill("F54T")
+                   c.txtorderno.Text = LastBill("F62T")
                    c.BtnSrt.PerformClick()
                    c.TxtRc.Text = "R01"
-                   Cell(c.KtFlex1, 1, 3, "2")
+                   Cell(c.KtFlex1, 1, 3, "1")
+                   Dim net = Val(c.LblNet.Text)
                    FigureTests.Save(c.BtnPrint)
+                   ' The party gets back the net the screen showed, as the bill took it.
+                   Assert.Equal(net, Val(Scalar("select le_amt from ledger where le_vtyp = '07' and le_cod = 'C001' and le_rn = (select sh_no from srethead order by sh_id desc limit 1)")))
                    For Each ac In {"F54CGST", "F54SGST"}
                        Assert.True(Val(Scalar("select sum(le_amt) from ledger where le_tc = '2' and le_cod = '" & ac & "'")) > 0)
-                       Assert.Equal(0.0, Val(Scalar("select round(sum(case when le_tc = '2' then le_amt else -le_amt end)::numeric, 2) from ledger where le_cod = '" & ac & "'")))
+                       Assert.Equal(0.0, Val(Scalar("select round(sum(case when le_tc = '2' then le_amt else -le_amt end)::numeric, 3) from ledger where le_cod = '" & ac & "'")))
                    Next
                    FigureTests.Close()
                End Sub)
