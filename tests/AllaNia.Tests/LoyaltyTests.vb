@@ -104,46 +104,32 @@ Public Class LoyaltyTests
         Return Scalar("select sh_no from salhead where sh_mobile = '" & mobile & "' order by sh_id desc")
     End Function
 
+    ''' <summary>The points earned yesterday are 1,151.84 less 100 and 50 redeemed: a float sum just under the 1,001.84
+    ''' shown (issue 62).</summary>
     <Fact>
     Public Sub With_Same_day_Point_Redeem_No_Redeem_Point_takes_only_points_earned_before_today()
         WithLoyalty(Sub(m)
                         MemberBill(m, "L59R", 1, 2)
-                        Exec("insert into points (p_lmcod, p_dt, p_billno, p_brcod, p_pointamt, p_trn) values ('L59R', '" & Format(m_Date.AddDays(-1), "yyyy-MM-dd") & "', 'L59OLD', 'HO', 40, 1)")
+                        Dim d = Format(m_Date.AddDays(-1), "yyyy-MM-dd")
+                        Exec("insert into points (p_lmcod, p_dt, p_billno, p_brcod, p_pointamt, p_trn) values ('L59R', '" & d & "', 'L59OLD', 'HO', 1151.84, 1), " &
+                             "('L59R', '" & d & "', 'L59R1', 'HO', 100, -1), ('L59R', '" & d & "', 'L59R2', 'HO', 50, -1)")
                         Dim f = OpenFrom(Of Redeem)(m.RedeemPointToolStripMenuItem)
                         Assert.False(TypeIn(f.TxtMobile, "9000000591"))
-                        Assert.Equal(40.0, Val(f.LblBalance.Text))
-                        f.TxtRc.Text = "R01"
-                        f.TxtAmt.Text = "50"
-                        Click(f.BtnSave)
-                        Assert.StartsWith("Error Points more than balance", Ui.LastMessage())
-                        f.TxtAmt.Text = "40"
-                        Click(f.BtnSave)
-                        Assert.StartsWith("Redeem No. ", Ui.LastMessage())
-                        Dim b = m.MdiChildren.OfType(Of Billing)().Last()
-                        TypeIn(b.TxtMob, "9000000591")
-                        Assert.Equal(0.0, Val(b.lblPoints.Text))
-                    End Sub)
-    End Sub
-
-    ''' <summary>Issue 62: a balance whose float sum falls just under the figure shown (1,151.84 less 100 and 50).</summary>
-    <Fact>
-    Public Sub Redeem_Point_takes_the_whole_balance_it_shows()
-        WithLoyalty(Sub(m)
-                        MemberBill(m, "L62F", 4, 1)
-                        Dim d = Format(m_Date.AddDays(-1), "yyyy-MM-dd")
-                        Exec("insert into points (p_lmcod, p_dt, p_billno, p_brcod, p_pointamt, p_trn) values ('L62F', '" & d & "', 'L62OLD', 'HO', 1151.84, 1), " &
-                             "('L62F', '" & d & "', 'L62R1', 'HO', 100, -1), ('L62F', '" & d & "', 'L62R2', 'HO', 50, -1)")
-                        Dim f = OpenFrom(Of Redeem)(m.RedeemPointToolStripMenuItem)
-                        Assert.False(TypeIn(f.TxtMobile, "9000000594"))
                         Assert.Equal(1001.84, Val(f.LblBalance.Text))
                         f.TxtRc.Text = "R01"
+                        f.TxtAmt.Text = "1010"
+                        Click(f.BtnSave)
+                        Assert.StartsWith("Error Points more than balance", Ui.LastMessage())
                         f.TxtAmt.Text = "1001.84"
                         Click(f.BtnSave)
                         Assert.StartsWith("Redeem No. ", Ui.LastMessage())
-                        Assert.False(TypeIn(f.TxtMobile, "9000000594"))
+                        Assert.False(TypeIn(f.TxtMobile, "9000000591"))
                         f.TxtAmt.Text = "1"
                         Click(f.BtnSave)
                         Assert.Equal("Error Points more than balance 0", Ui.LastMessage())
+                        Dim b = m.MdiChildren.OfType(Of Billing)().Last()
+                        TypeIn(b.TxtMob, "9000000591")
+                        Assert.Equal(0.0, Val(b.lblPoints.Text))
                     End Sub)
     End Sub
 
