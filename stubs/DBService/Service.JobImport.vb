@@ -1,4 +1,4 @@
-' Stand-in for the DBService web service: the web methods of the job import (issue 20): Job Import
+' Stand-in for the DBService web service: the web methods of the job import: Job Import
 ' Stock In (JobImport: GETJOBPENDINGCONVERT, fsUpdateJOBIMPORT) and Job Import Stock Out
 ' (JobImportOutward: GETJOBPENDINGIMPORTDETAIL, fsUpdateJOBIMPORTOUTWARD), over the tables of
 ' sql/accounts.JobImport.sql.

@@ -1,4 +1,4 @@
-' Stand-in for the DBService web service: the web methods of job work (issue 20): the job master
+' Stand-in for the DBService web service: the web methods of job work: the job master
 ' of Job Entry (JobMas through ClassJobmasFn: fSADDJOBMASXML, fvGetJOBMAS, the work of the
 ' client's ADD_JOBMAS and GET_JOBMAS) and the Job Register (JobRegister through
 ' ClassPurchaseReportfn.GetJobReg: fvGetJOBreg, the work of RPT_JOBREG) and job inward (JOBINWARD

@@ -1,4 +1,4 @@
-' Stand-in for the DBService web service: the web methods of the masters (issue 14): group parents
+' Stand-in for the DBService web service: the web methods of the masters: group parents
 ' and deletes for AccMas and GroupMaster, branches and business units (Brmas, BranchSwap, BunitMas),
 ' salesmen (SalesManMaster and every salesman lookup), customers and suppliers (Cusmas, Supmas),
 ' profit centres, narrations, currencies, locations, delivery men, and the accounts' documents with the

@@ -1,6 +1,6 @@
 Imports allaNia
 
-''' <summary>Barcode Print (issue 15) as Mainform opens it, logged in as ADMIN.</summary>
+''' <summary>Barcode Print as Mainform opens it, logged in as ADMIN.</summary>
 Public Class BarcodePrintTests
     ''' <summary>Runs a statement of literal values made by the test through the program's client.</summary>
     Private Shared Sub Exec(sql As String)

@@ -1,6 +1,6 @@
 Imports allaNia
 
-''' <summary>Stock, ledger and report figures (issue 48) as the program's screens give them: a transfer
+''' <summary>Stock, ledger and report figures as the program's screens give them: a transfer
 ''' to a branch made in Branch Master, a delivery note invoiced, a bill returned twice, a POS bill's
 ''' offer in the books, the stock ledger within a day, cash bills in Customer Wise GP, an order received
 ''' in full and a bank receipt's cheque number. Codes start with F48 so no other test meets them.</summary>
@@ -94,7 +94,7 @@ Public Class FigureTests
                    Save(b.BtnPrint)
                    Assert.Equal(a - 5, Stock("F48T1"))
                    Assert.Equal(c - 5, Stock("F48T2"))
-                   ' The receiving branch takes the transfer in by its GRN's Import, once (issue 54).
+                   ' The receiving branch takes the transfer in by its GRN's Import, once.
                    Assert.Equal(a2, Stock("F48T1", "F48B"))
                    Dim no = Scalar("select max(sh_no) from tfrhead where sh_cucod = 'F48B' and sh_id = (select max(sd_shid) from tfrdet where sd_pc = 'F48T2')")
                    Dim g = OpenFrom(Of Purchase)(m.GRNEntryToolStripMenuItem)

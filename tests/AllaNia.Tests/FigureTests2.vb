@@ -1,6 +1,6 @@
 Imports allaNia
 
-''' <summary>Figures of issue 54 as the screens give them: Billing's tax and a member's discount from one
+''' <summary>Figures as the screens give them: Billing's tax and a member's discount from one
 ''' bill to the next, a cancelled bill in the Sales Register, POS cash bills in Rep Wise, a sales return's
 ''' GST, a GRN cancel in the stock ledger and the points a member's bill earns. Codes start with F54.</summary>
 Public Class FigureTests2
@@ -120,7 +120,7 @@ Public Class FigureTests2
     Public Sub A_sales_returns_GST_leaves_the_GST_accounts()
         Ui.Run(Sub()
                    Dim m = Admin()
-                   ' 48.75 at 28 % is 13.65 of tax: halves of 6.825, each rounded on the bill (issue 62).
+                   ' 48.75 at 28 % is 13.65 of tax: halves of 6.825, each rounded on the bill.
                    Product("F62T", 48.75, 28, 30)
                    Account("F54CGST", "F54 CGST OUTPUT", "CUL")
                    Account("F54SGST", "F54 SGST OUTPUT", "CUL")

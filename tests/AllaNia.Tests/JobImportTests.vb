@@ -1,6 +1,6 @@
 Imports allaNia
 
-''' <summary>The job imports (issue 20): Job Import Stock In and Stock Out through the screens Mainform
+''' <summary>The job imports: Job Import Stock In and Stock Out through the screens Mainform
 ''' opens, logged in as ADMIN, with pending lines the test writes through the program's client.</summary>
 Public Class JobImportTests
     ''' <summary>Runs a statement of literal values made by the test through the program's client.</summary>

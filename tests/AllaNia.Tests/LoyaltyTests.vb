@@ -1,6 +1,6 @@
 Imports allaNia
 
-''' <summary>A loyalty type's discount lines and a tier-1 member's bill (issue 46). Codes start with L46.</summary>
+''' <summary>A loyalty type's discount lines and a tier-1 member's bill. Codes start with L46.</summary>
 Public Class LoyaltyTests
     ''' <summary>Product code of group gc at rate, 30 in stock at HO, sold to the sales account L46SALES.</summary>
     Private Shared Sub Product(code As String, gc As String, rate As Double)
@@ -105,7 +105,7 @@ Public Class LoyaltyTests
     End Function
 
     ''' <summary>The points earned yesterday are 1,151.84 less 100 and 50 redeemed: a float sum just under the 1,001.84
-    ''' shown (issue 62).</summary>
+    ''' shown.</summary>
     <Fact>
     Public Sub With_Same_day_Point_Redeem_No_Redeem_Point_takes_only_points_earned_before_today()
         WithLoyalty(Sub(m)

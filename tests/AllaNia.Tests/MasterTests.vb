@@ -1,6 +1,6 @@
 Imports allaNia
 
-''' <summary>The account masters (issue 14) through the screens Mainform opens, logged in as ADMIN.</summary>
+''' <summary>The account masters through the screens Mainform opens, logged in as ADMIN.</summary>
 Public Class MasterTests
     <Fact>
     Public Sub A_salesman_is_saved_and_refills_when_its_code_is_entered_again()

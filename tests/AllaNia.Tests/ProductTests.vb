@@ -1,6 +1,6 @@
 Imports allaNia
 
-''' <summary>The product masters (issue 15) through the screens Mainform opens, logged in as ADMIN.</summary>
+''' <summary>The product masters through the screens Mainform opens, logged in as ADMIN.</summary>
 Public Class ProductTests
     ''' <summary>Runs a statement of literal values made by the test through the program's client.</summary>
     Private Shared Sub Exec(sql As String, Optional cons As String = Nothing)

@@ -1,6 +1,6 @@
 Imports allaNia
 
-''' <summary>The sales screens' jobs (issue 16): POS bills, offers, quotations, sales returns,
+''' <summary>The sales screens' jobs: POS bills, offers, quotations, sales returns,
 ''' delivery notes, transfers, their cancel and copy screens, the e-invoice copies and redeeming
 ''' points. Codes start with S2 so no other test meets them.</summary>
 Public Class SalesJobTests

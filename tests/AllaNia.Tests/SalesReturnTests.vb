@@ -1,6 +1,6 @@
 Imports allaNia
 
-''' <summary>The last sales jobs (issue 16): DC Return (Inventory > Transactions) and Bill Edit
+''' <summary>The last sales jobs: DC Return (Inventory > Transactions) and Bill Edit
 ''' (Inventory > Tools). Codes start with S3 so no other test meets them.</summary>
 Public Class SalesReturnTests
     ''' <summary>Product code at rate with qty in stock at HO, sold to the sales account S3SALES.</summary>

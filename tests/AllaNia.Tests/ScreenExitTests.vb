@@ -1,6 +1,6 @@
 Imports allaNia
 
-''' <summary>Screens that ended, froze or trapped the program in a user's hands (issue 47): each run to its
+''' <summary>Screens that ended, froze or trapped the program in a user's hands: each run to its
 ''' end as a user does it. Codes start with X7.</summary>
 Public Class ScreenExitTests
     ''' <summary>Product code at rate, sold to X7SALES, with one stock batch at HO for each rate given.</summary>

@@ -1,6 +1,6 @@
 Imports allaNia
 
-''' <summary>Screens that ended or locked the program, and entry that landed on the wrong line (issues 53 and 58),
+''' <summary>Screens that ended or locked the program, and entry that landed on the wrong line,
 ''' each run as a user does it. Codes start with X53 or X58.</summary>
 Public Class ScreenLockTests
     ''' <summary>Picks the first row of the next search list to show, with Enter on the list.</summary>
@@ -158,7 +158,7 @@ Public Class ScreenLockTests
 
     ''' <summary>Leaves box with a wrong value twice, as Mono validates it again whenever the window is activated (under a
     ''' window manager, each time the message closes): the message shows once and the box keeps the focus; then the
-    ''' right value (when given) is taken and the wrong one, typed again, is told once more (issue 62); and the screen's
+    ''' right value (when given) is taken and the wrong one, typed again, is told once more; and the screen's
     ''' exit button closes it.</summary>
     Private Shared Sub RefusedOnce(box As Control, wrong As String, message As String, right As String, exitButton As Control)
         Dim n = Ui.Messages.Count
@@ -177,7 +177,7 @@ Public Class ScreenLockTests
         Assert.True(f.IsDisposed)
     End Sub
 
-    ''' <summary>Issue 58: a wrong number in Bill Cancel, Transfer Cancel and GRN Cancel came back after every OK.</summary>
+    ''' <summary>A wrong number in Bill Cancel, Transfer Cancel and GRN Cancel came back after every OK.</summary>
     <Fact>
     Public Sub A_wrong_number_in_Bill_Transfer_and_GRN_Cancel_is_told_once_and_Exit_leaves()
         Ui.Run(Sub()
@@ -191,7 +191,7 @@ Public Class ScreenLockTests
                End Sub)
     End Sub
 
-    ''' <summary>Issues 58 and 62: the other lookups that showed their message inside Validating; the branch boxes typed into by
+    ''' <summary>The other lookups that showed their message inside Validating; the branch boxes typed into by
     ''' a user tied to no branch (X58ALL, with ADMIN's rights and password).</summary>
     <Fact>
     Public Sub A_wrong_bill_branch_or_product_code_is_told_once_and_can_be_corrected_or_left()

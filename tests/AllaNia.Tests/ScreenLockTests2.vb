@@ -1,6 +1,6 @@
 Imports allaNia
 
-''' <summary>Screens that ended the program or showed nothing (issue 58, points 2 to 4), each run as a user does it.
+''' <summary>Screens that ended the program or showed nothing, each run as a user does it.
 ''' Codes start with X58.</summary>
 Public Class ScreenLockTests2
     <Fact>

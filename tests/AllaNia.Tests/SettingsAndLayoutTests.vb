@@ -1,6 +1,6 @@
 Imports allaNia
 
-''' <summary>Issue 49: the settings that went to each other's columns, loyalty dates, Redeem Point's Exit,
+''' <summary>The settings that went to each other's columns, loyalty dates, Redeem Point's Exit,
 ''' a fresh debit or credit note's first line and total, date boxes drawn empty, and the screens' boxes
 ''' a user must be able to click. Codes start with T49 so no other test meets them.</summary>
 Public Class SettingsAndLayoutTests

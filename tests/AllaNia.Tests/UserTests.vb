@@ -1,6 +1,6 @@
 Imports allaNia
 
-''' <summary>Users, rights and settings (issue 26) through the screens Mainform opens.</summary>
+''' <summary>Users, rights and settings through the screens Mainform opens.</summary>
 Public Class UserTests
     Private Shared Sub Exec(sql As String)
         Dim Srv As New DBService.DBService With {.Url = m_URL}

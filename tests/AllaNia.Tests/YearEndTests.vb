@@ -1,6 +1,6 @@
 Imports allaNia
 
-''' <summary>The year-end tools of the Tools menu (issue 26): closing entries, A/c Posting POS,
+''' <summary>The year-end tools of the Tools menu: closing entries, A/c Posting POS,
 ''' document number initialisation and backup, through the screens Mainform opens.</summary>
 Public Class YearEndTests
     Private Shared Sub Exec(sql As String)
