@@ -5,7 +5,7 @@ Namespace allaNia
 Partial Public Class Mainform
     Inherits System.Windows.Forms.Form
 
-    ' from Mainform.4.vb: gpbill
+    ' from Mainform.InventoryAndReportMenus.vb: gpbill
     Private Sub BillwiseGPToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         ' gpbill differs from GpBil, which the BillWiseGP menu opens, by more than case, so they
         ' are two different types.
@@ -15,7 +15,7 @@ Partial Public Class Mainform
         form.Show()
     End Sub
 
-    ' from Mainform.4.vb: Billsale
+    ' from Mainform.InventoryAndReportMenus.vb: Billsale
     Private Sub BillwiseSales_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         ' Opens Billsale, a different type from SalRegDet, which the bill-wise sales menu item
         ' opens.
