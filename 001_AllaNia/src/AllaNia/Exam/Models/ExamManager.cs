@@ -34,9 +34,13 @@ namespace AllaNia.Exam.Models
 
                 foreach (var snvTxt in File.ReadAllLines(ExamDataFile, Encoding.Default))
                 {
-                    // ParseSinavString returns null for a line it can't parse, so Exams may hold
-                    // null entries.
-                    Exams.Add(ParseSinavString(snvTxt));
+                    // ParseSinavString returns null for a line it can't parse; such lines are
+                    // skipped.
+                    var snv = ParseSinavString(snvTxt);
+                    if (snv != null)
+                    {
+                        Exams.Add(snv);
+                    }
                 }
             }
             catch (Exception ex)
