@@ -164,6 +164,7 @@ namespace AllaNia.Exam
             try
             {
                 if (_examQuestions == null || _examQuestions.Count == 0) throw new Exception("Yazdırılacak soru yok.");
+                foreach (var soru in _examQuestions) soru.IsUsed = false;
 
                 var sayfaNo = 1;
                 var sutunNo = 1;
@@ -225,13 +226,14 @@ namespace AllaNia.Exam
                 {
                     // A question that would reach or exceed the limit ends the column. Later,
                     // shorter questions are not tried, so the question order is kept.
-                    if (yukseklik + _minQuestionSpaceSetting + kalanSoru.QuestionPageHeight >= maxYukseklik) break;
+                    if (sutundakiSorular.Count > 0 &&
+                        yukseklik + _minQuestionSpaceSetting + kalanSoru.QuestionPageHeight >= maxYukseklik) break;
                     sutundakiSorular.Add(kalanSoru);
                     yukseklik += _minQuestionSpaceSetting + kalanSoru.QuestionPageHeight;
                 }
 
-                // A single question taller than the column is never placed. The loop stops there
-                // and its IsUsed stays false.
+                // A single question taller than the column is still placed alone at the column
+                // top, so no remaining question is left unplaced.
                 if (sutundakiSorular.Count == 0) return false;
 
                 // A lone question has no gap to spread across, so it sits at the column top
@@ -363,7 +365,8 @@ namespace AllaNia.Exam
                     _printerTopMargin = pageSettings.PrintableArea.Top / 3.937f;
 
                     var printDoc = new PrintDocument();
-                    printDoc.PrinterSettings.PrinterName = pDialog.PrinterSettings.PrinterName;
+                    printDoc.PrinterSettings = pDialog.PrinterSettings;
+                    printDoc.DefaultPageSettings = pageSettings;
                     printDoc.PrintPage += printDocument_PrintPage;
                     printDoc.Print();
                 }
@@ -680,7 +683,7 @@ namespace AllaNia.Exam
                 // The question number is right-aligned in a 10 mm box that ends 3 mm left of the
                 // image.
                 var bounds4 = new RectangleF(
-                    (float)(soruInfo.PagePositionLeft - 3 - 10), yukseklik, 10, 10);
+                    (float)(soruInfo.PagePositionLeft - _printerLeftMargin - 3 - 10), yukseklik, 10, 10);
                 e.Graphics.DrawString((soruInfo.TemporaryQuestionNo) + ".",
                     new Font("arial tur", 10, System.Drawing.FontStyle.Bold),
                     Brushes.Black, bounds4,
