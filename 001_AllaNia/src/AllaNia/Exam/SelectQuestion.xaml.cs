@@ -171,7 +171,7 @@ namespace AllaNia.Exam
                     // For example, the second slot in a row starts at 5 + 1*218 = 223.
                     double nextLeft = 5 + (sayac - 1) * (dimW + 2);
                     SecilenSoruYerlestir(soruInfo, nextTop, nextLeft);
-                    _totalSelectedQuestionCount++;
+                    _totalSelectedQuestionCount = SelectedQuestions.Count;
                 }
 
                 txtSoruSayisi.Text = _totalSelectedQuestionCount.ToString();
@@ -584,6 +584,7 @@ namespace AllaNia.Exam
             {
                 mainGrid.Children.Remove(_dragThumb);
                 this._dragThumb = null;
+                T.moving = false;
                 return;
             }
             var nesne = soruPrompt.Rectangle;
@@ -743,6 +744,7 @@ namespace AllaNia.Exam
             }
             catch (Exception ex)
             {
+                this.Visibility = Visibility.Visible;
                 CommonService.ShowMessage(ex.Message, "", "A175");
             }
         }
