@@ -78,14 +78,16 @@ namespace AllaNia.HomePage
                 case BookContentType.Unit:
                     LoadUnitsAndExtras();
                     // A Unit page falls through into the shared paging code once units and extras
-                    // are loaded. The other page types skip LoadUnitsAndExtras, so they reach
-                    // paging with _allContents still empty.
+                    // are loaded. The other page types skip LoadUnitsAndExtras and load their
+                    // section's items below before paging.
                     goto case BookContentType.Extras;
                 case BookContentType.Extras:
                 case BookContentType.Animations:
                 case BookContentType.Posters:
                 case BookContentType.Songs:
                 case BookContentType.FlashCards:
+                    if (_pageType != BookContentType.Unit)
+                        LoadSectionContents();
                     // Ceiling division of the item count by the page size (18). For example, 40
                     // items give 40 / 18 = 2, and since 2 * 18 = 36 < 40 the count becomes 3
                     // parts. With no items it stays 0, and ShowPart(0) then adds nothing.
@@ -127,6 +129,15 @@ namespace AllaNia.HomePage
             {
                 CommonService.ShowError(ex.Message, "Hata", "HP");
             }
+        }
+
+        private void LoadSectionContents()
+        {
+            var section = _bookContent.Extras?.FirstOrDefault(c => c.UnitType == _pageType);
+            if (section == null) return;
+            txtTitle.Text = section.Title;
+            if (section.ExtrasContent != null)
+                LoadUnits(section.ExtrasContent.OrderBy(c => c.Order), _pageType);
         }
 
         private void LoadBookContents()
