@@ -105,6 +105,13 @@ namespace AllaNia.HomePage
                 case BookContentType.Posters:
                 case BookContentType.Songs:
                 case BookContentType.FlashCards:
+                    if (_pageType != BookContentType.Unit && _pageType != BookContentType.Extras)
+                    {
+                        var extra = _bookContent.Extras?.FirstOrDefault(c => c.UnitType == _pageType);
+                        txtTitle.Text = extra?.Title;
+                        if (extra?.ExtrasContent != null)
+                            LoadUnits(extra.ExtrasContent.OrderBy(c => c.Order), _pageType);
+                    }
                     // Round the page count up so a final partial page still counts. Worked
                     // example: 14 items / 6 = 2 by integer division, 2*6 = 12 < 14, so the count
                     // becomes 3. With 12 items the count stays 2, and with no items it is 0.
