@@ -595,7 +595,10 @@ namespace AllaNia.Library
             }
             catch (Exception ex)
             {
-                ((UserBook)sender).Visibility = Visibility.Collapsed;
+                if (!IsEditMode)
+                {
+                    ((UserBook)sender).Visibility = Visibility.Collapsed;
+                }
                 CommonService.ShowMessage(ex.Message);
             }
         }
@@ -1300,6 +1303,8 @@ namespace AllaNia.Library
             {
                 loading.Close();
                 CommonService.ShowMessage(ex.Message, "", "A210");
+                _activeWindow = WindowType.Local;
+                return false;
             }
             finally
             {
