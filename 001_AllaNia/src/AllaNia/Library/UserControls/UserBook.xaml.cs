@@ -258,6 +258,14 @@ namespace AllaNia.Library.UserControls
             {
                 grdDownlingGosterge.Visibility = Visibility.Hidden;
                 Opacity = 1;
+                try
+                {
+                    if (File.Exists(_temporaryDownloadDocument))
+                        File.Delete(_temporaryDownloadDocument);
+                }
+                catch (Exception)
+                {
+                }
             }
         }
 
@@ -356,7 +364,16 @@ namespace AllaNia.Library.UserControls
 
         void wc_DownloadFileCompleted(object sender, AsyncCompletedEventArgs e)
         {
-            IndirilenKapakResminiYukle();
+            try
+            {
+                if (e.Error != null || e.Cancelled)
+                    return;
+
+                IndirilenKapakResminiYukle();
+            }
+            catch (Exception)
+            {
+            }
         }
 
         private void IndirilenKapakResminiYukle()
