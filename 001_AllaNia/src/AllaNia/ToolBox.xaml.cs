@@ -237,9 +237,10 @@ namespace AllaNia
             if (isDragging && draggableControl != null)
             {
                 // The offset is the pointer position in the parent minus the grab point inside the
-                // box. For example, a grab at (20,30) with the pointer at (220,130) in the parent
-                // gives X=200 and Y=100, applied on top of the layout position.
+                // box and minus the box's layout offset. For example, a grab at (20,30) with the
+                // pointer at (220,130) in the parent and a layout offset of (0,0) gives X=200 and Y=100.
                 System.Windows.Point currentPosition = e.GetPosition(this.Parent as UIElement);
+                var layoutOffset = VisualTreeHelper.GetOffset(draggableControl);
                 // An existing TranslateTransform is reused. If RenderTransform is missing or is
                 // another transform type, it is replaced by a new TranslateTransform.
                 var transform = draggableControl.RenderTransform as TranslateTransform;
@@ -249,8 +250,8 @@ namespace AllaNia
                     draggableControl.RenderTransform = transform;
                 }
 
-                transform.X = currentPosition.X - clickPosition.X;
-                transform.Y = currentPosition.Y - clickPosition.Y;
+                transform.X = currentPosition.X - clickPosition.X - layoutOffset.X;
+                transform.Y = currentPosition.Y - clickPosition.Y - layoutOffset.Y;
             }
         }
         public void SaveToolBoxSettings()
@@ -519,7 +520,7 @@ namespace AllaNia
 
         private void OpenColorAndThicknessBox(System.Windows.Point point, SubToolBoxType boxType, bool showColorPalette = true, bool showThicknessPalette = true, LeftRightAlignment alignment = LeftRightAlignment.Right)
         {
-            if (_activeLeftSubToolBox == boxType)
+            if ((alignment == LeftRightAlignment.Left ? _activeLeftSubToolBox : _activeRightSubToolBox) == boxType)
             {
                 DisposeAltPalet(alignment);
                 _colorAndThicknessBox = null;
