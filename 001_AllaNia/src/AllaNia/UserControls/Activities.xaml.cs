@@ -73,11 +73,8 @@ namespace AllaNia.UserControls
                 _inkCanvas.MouseMove += inkCanvas__MouseMove;
                 _inkCanvas.MouseUp += inkCanvas__MouseUp;
 
-                // When selectedActivity is null, the predicate is always false, so CurrentActivity
-                // is null. ShowActivity then fails on CurrentActivity, and the outer catch reports
-                // it.
-                CurrentActivity = _activityList.FirstOrDefault(c =>
-                    selectedActivity != null &&
+                // When selectedActivity is null, the first activity in the list is used.
+                CurrentActivity = selectedActivity == null ? _activityList.FirstOrDefault() : _activityList.FirstOrDefault(c =>
                     c.ActivityNo == selectedActivity.ActivityNo &&
                     c.LessonNo == selectedActivity.LessonNo &&
                     c.UnitNo == selectedActivity.UnitNo);
@@ -108,9 +105,8 @@ namespace AllaNia.UserControls
             _inkCanvas.MouseMove += inkCanvas__MouseMove;
             _inkCanvas.MouseUp += inkCanvas__MouseUp;
 
-            // Both a load failure and a missing current activity close the control and throw. Here
-            // CloseActivities reads CurrentActivity.Page, so when CurrentActivity is null it
-            // throws NullReferenceException before the intended exception.
+            // Both a load failure and a missing current activity close the control and throw.
+            // CloseActivities skips the page number when CurrentActivity is null.
             if (!LoadActivityInformation(activityModel) || CurrentActivity == null)
             {
                 CloseActivities();
@@ -126,11 +122,12 @@ namespace AllaNia.UserControls
 
             if (_toolBox != null)
             {
-                // The Ileri2 and Geri2 handlers are attached on every Loaded event and are never
-                // detached in CloseActivities. CommonService.ActivityIsShowing controls whether
-                // they act.
+                // The Ileri2 and Geri2 handlers are attached once per instance and are detached in
+                // CloseActivities. CommonService.ActivityIsShowing controls whether they act.
                 _toolBox.txtSayfaNow.FontSize = 11;
 
+                _toolBox.btnIleri2.Click -= btnIleri2_Click;
+                _toolBox.btnGeri2.Click -= btnGeri2_Click;
                 _toolBox.btnIleri2.Click += btnIleri2_Click;
                 _toolBox.btnGeri2.Click += btnGeri2_Click;
             }
@@ -721,8 +718,8 @@ namespace AllaNia.UserControls
         public void ShowActivityResult()
         {
 
-            // When _activitiesCompleted is false, the body runs once. When the user says No to the
-            // quit prompt, the method returns before the flag is set.
+            // The body runs once. When the user says No to the quit prompt, the method returns
+            // before the flag is set.
             do
             {
                 if (!_lastActivity)
@@ -730,7 +727,7 @@ namespace AllaNia.UserControls
                             MessageBoxButton.YesNo,
                             MessageBoxImage.Question) == MessageBoxResult.No)
                         return;
-            } while (_activitiesCompleted);
+            } while (false);
 
             _activitiesCompleted = true;
         }
@@ -777,10 +774,13 @@ namespace AllaNia.UserControls
 
         public void CloseActivities()
         {
-            MainWindow.TmpPageNo = CurrentActivity.Page;
+            if (CurrentActivity != null)
+                MainWindow.TmpPageNo = CurrentActivity.Page;
 
             // Detaching the shared toolbox buttons keeps a closed instance from reacting to later
             // clicks. The ink canvas mouse handlers stay attached.
+            _toolBox.btnIleri2.Click -= btnIleri2_Click;
+            _toolBox.btnGeri2.Click -= btnGeri2_Click;
             _toolBox.btnSubBoxNext.Click -= btnNextQuestion_Click;
             _toolBox.btnSubBoxPrevious.Click -= btnPreviousQuestion_Click;
             _toolBox.btnSubBoxClose.Click -= btnClose_Click;
