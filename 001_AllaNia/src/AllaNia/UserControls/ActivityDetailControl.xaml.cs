@@ -630,6 +630,7 @@ namespace AllaNia.UserControls
         /// </summary>
         public void ReloadMemoryGameActivity()
         {
+            _memoryGameButtonControl = null;
             var items = CommonHelper.FindVisualChildren<MemoryGameButtonControl>(canvasActivity).Where(c => c.ActivityDetail.DetailType == ActivityDetailType.MemoryGame).ToList();
             foreach (var item in items)
             {
