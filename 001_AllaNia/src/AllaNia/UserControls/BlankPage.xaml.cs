@@ -94,13 +94,18 @@ public partial class BlankPage
         // A page can be identified by either its saved file name or its current drawing file name.
         var pageSettings = BlankPageList.FirstOrDefault(c => c.SavedDrawingFileName == drawingFileName || c.DrawingFileName == drawingFileName);
 
+        var index = _currentIndex;
+        // When the shown page is removed, move the index past the end so the setter does not
+        // save the canvas under the page that takes its place.
+        if (BlankPageList.IndexOf(pageSettings) == index) _currentIndex = BlankPageList.Count;
+
         BlankPageList.Remove(pageSettings);
 
         // After removal, step back one page. At the first page, stay at index 0 while pages
         // remain. If none remain, add a fresh page so the list is never left empty.
-        if (BlankPageIndexNow > 0)
+        if (index > 0)
         {
-            BlankPageIndexNow = BlankPageIndexNow - 1;
+            BlankPageIndexNow = index - 1;
             LoadPageEventHandler?.Invoke(BlankPageList[BlankPageIndexNow]);
         }
         else if (BlankPageList.Count > 0)
