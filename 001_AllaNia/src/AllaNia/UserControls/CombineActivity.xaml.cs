@@ -340,6 +340,8 @@ namespace AllaNia.UserControls
                                 Canvas.SetLeft(_draggedShape, Tasi.nesneLeft0);
                                 Canvas.SetTop(_draggedShape, Tasi.nesneTop0);
                             }
+
+                            break;
                         }
                     }
                 }
