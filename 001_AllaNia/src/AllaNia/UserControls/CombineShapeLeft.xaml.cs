@@ -51,8 +51,9 @@ namespace AllaNia.UserControls
                 {
                     return;
                 }
-                // The handler is attached again on every call to the shared resource, so repeated
-                // effects raise AnimasyonTamamlandi more than once per finish.
+                // The handler is detached before it is attached to the shared resource, so repeated
+                // effects raise AnimasyonTamamlandi once per finish.
+                sb.Completed -= sb_Completed;
                 sb.Completed += sb_Completed;
                 sb.Begin(this);
             }
@@ -69,6 +70,7 @@ namespace AllaNia.UserControls
                 {
                     return;
                 }
+                sb.Completed -= sb_Completed;
                 sb.Completed += sb_Completed;
                 sb.Begin(this);
             }
