@@ -135,7 +135,11 @@ namespace AllaNia.UserControls
         {
             var filter = ((SearchBox) sender).SearchText;
             _filteredContents = _allContents.Where(c => c.PageText.ToLowerInvariant().Contains(filter.ToLowerInvariant())).ToList();
-            ShowPart(_partNow);
+            _partCount = _filteredContents.Count / 10;
+            if (_partCount * 10 < _filteredContents.Count) _partCount++;
+            scrllPage.Maximum = _partCount - 1;
+            scrllPage.Value = 0;
+            ShowPart(0);
         }
     }
 }
