@@ -118,8 +118,10 @@ namespace AllaNia.UserControls
             // With an empty name both faces stay blank.
             if (this._cardName == "")
                 return;
-            this.LoadImage(this._fistImageBytes, this.imgFirstImage, out this._firstImageWidth, out this._firstImageHeight, out this._firstImageLoaded);
-            this.LoadImage( this._secondImageBytes, this.imgSecondImage, out this._secondImageWidth, out this._secondImageHeight, out this._secondImageLoaded);
+            if (this._fistImageBytes != null)
+                this.LoadImage(this._fistImageBytes, this.imgFirstImage, out this._firstImageWidth, out this._firstImageHeight, out this._firstImageLoaded);
+            if (this._secondImageBytes != null)
+                this.LoadImage( this._secondImageBytes, this.imgSecondImage, out this._secondImageWidth, out this._secondImageHeight, out this._secondImageLoaded);
         }
 
         /// <summary>
@@ -183,9 +185,9 @@ namespace AllaNia.UserControls
             try
             {
                 this.txtCardNo.Text = (cardIndex + 1).ToString() + @" / " + this._cardList.Count.ToString();
-                // The full path becomes the prefix that SetCardNames appends its three suffixes
+                // The list entry becomes the prefix that SetCardNames appends its three suffixes
                 // to.
-                this._cardName = CommonService.Paths.BaseBookDirectory + "Book\\Images\\FlashCards\\" + this._cardList[cardIndex];
+                this._cardName = this._cardList[cardIndex];
                 this.SetCardNames();
                 this.LoadImage( this._fistImageBytes, this.imgFirstImage, out this._firstImageWidth, out this._firstImageHeight, out this._firstImageLoaded);
                 this.LoadImage(this._secondImageBytes, this.imgSecondImage, out this._secondImageWidth, out this._secondImageHeight, out this._secondImageLoaded);
