@@ -60,7 +60,7 @@ namespace AllaNia.UserControls
                 File.WriteAllBytes(_tempFlashFile, CommonService.Encrypt(File.ReadAllBytes(_flashFile)));
 
 
-                _player.Play(_flashFile);
+                _player.Play(_tempFlashFile);
             }
             catch (Exception ex)
             {
