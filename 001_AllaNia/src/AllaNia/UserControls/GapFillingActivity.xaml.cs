@@ -524,8 +524,9 @@ namespace AllaNia.UserControls
             // Handling the event stops it from reaching the control-level MouseDown, which would
             // hide the menu that is about to open.
             e.Handled = true;
-            _tiklananKelime = sender as Word;
-            if (_tiklananKelime != null && _tiklananKelime.WordTag.Answered) return;
+            var tiklanan = sender as Word;
+            if (tiklanan != null && tiklanan.WordTag.Answered) return;
+            _tiklananKelime = tiklanan;
 
             if (_eleman.Type == "SCB" || _eleman.Type == "KCB")
             {
