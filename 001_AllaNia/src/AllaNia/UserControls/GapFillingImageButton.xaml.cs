@@ -35,7 +35,7 @@ namespace AllaNia.UserControls
             }
             else
             {
-                imgSekil.Visibility = Visibility.Visible;
+                imgSekil.Visibility = Visibility.Hidden;
             }
         }
     }
