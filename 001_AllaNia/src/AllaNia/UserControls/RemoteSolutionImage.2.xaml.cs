@@ -76,7 +76,8 @@ namespace AllaNia.UserControls
 						throw new Exception("Çözüm için internet bağlantısı gereklidir.");
 					}
 				}
-				using (Stream stream = GetStreamFromUrl(_question.VideoSolutionUrl))
+				string localPath = CommonService.Paths.BaseBookDirectory + "Book\\Video\\QuizVideo\\C_" + _question.QuestionId + ".jpg";
+				using (Stream stream = File.Exists(localPath) ? (Stream)File.OpenRead(localPath) : GetStreamFromUrl(_question.VideoSolutionUrl))
 				{
 					imgCozum.Source = BitmapFrame.Create(stream, BitmapCreateOptions.None, BitmapCacheOption.OnLoad);
 					imgCozum.MaxHeight = imgCozum.Source.Height * 1.5;
