@@ -70,7 +70,7 @@ namespace AllaNia.UserControls
                     }
                 }
 
-                using (var stream = GetStreamFromUrl(_question.VideoSolutionUrl))
+                using (var stream = File.Exists(path) ? (Stream)File.OpenRead(path) : GetStreamFromUrl(_question.VideoSolutionUrl))
                 {
                     imgCozum.Source = BitmapFrame.Create(stream, BitmapCreateOptions.None, BitmapCacheOption.OnLoad);
                     // Display is capped at 1.5 times the image's size. A 300-wide image may grow
