@@ -58,7 +58,10 @@ namespace AllaNia.UserControls
         {
             FrameworkElement card = (FrameworkElement)sender;
 
-            PageSelected(int.Parse(card.Tag.ToString()));
+            if (card.Tag == null)
+                return;
+
+            PageSelected?.Invoke(int.Parse(card.Tag.ToString()));
         }
     }
 }
