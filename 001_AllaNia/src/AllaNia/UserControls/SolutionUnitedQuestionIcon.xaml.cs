@@ -53,7 +53,7 @@ namespace AllaNia.UserControls
             }
             else
             {
-                imgSekil.Visibility = Visibility.Visible;
+                imgSekil.Visibility = Visibility.Hidden;
             }
         }
     }
