@@ -49,6 +49,7 @@ namespace AllaNia.UserControls {
 
                 // Unloaded hands the alternative directive keys back to the toolbox.
                 Unloaded += etkDogruYanlis_Unloaded;
+                Loaded += etkDogruYanlis_Loaded;
                 _element = elementTag;
                 _toolBox = toolBox;
 
@@ -132,6 +133,23 @@ namespace AllaNia.UserControls {
 
         private void etkDogruYanlis_Unloaded(object sender, RoutedEventArgs e) {
             _toolBox.AlternativeDirectiveKeysOpen = false;
+            _toolBox.btnIleri2.Click -= btnIleri2_Click;
+            _toolBox.btnGeri2.Click -= btnGeri2_Click;
+            _timer.Stop();
+            _timer.Tick -= timer_Tick;
+        }
+
+        private void etkDogruYanlis_Loaded(object sender, RoutedEventArgs e) {
+            _toolBox.AlternativeDirectiveKeysOpen = true;
+            _toolBox.btnIleri2.Click -= btnIleri2_Click;
+            _toolBox.btnIleri2.Click += btnIleri2_Click;
+            _toolBox.btnGeri2.Click -= btnGeri2_Click;
+            _toolBox.btnGeri2.Click += btnGeri2_Click;
+            if (!_testCompleted && _activityInfo != null) {
+                _timer.Tick -= timer_Tick;
+                _timer.Tick += timer_Tick;
+                _timer.Start();
+            }
         }
 
         /// <summary>
