@@ -150,7 +150,7 @@ namespace AllaNia.Zoom
             {
                 App.ToolContext.CurrentBook.NextPageClicked += GetNextPage;
                 App.ToolContext.CurrentBook.PreviousPageClicked += GetPreviousPage;
-                App.ToolContext.CurrentBook.GotoPageClicked += OpenBookPage;
+                App.ToolContext.CurrentBook.GotoPageClicked += GotoPage;
                 App.ToolContext.CurrentBook.ShowQuestionClicked += OpenTestPage;
                 App.ToolContext.CurrentBook.ShowQuestionAnswerClicked += ShowQuestionAnswer;
                 App.ToolContext.CurrentBook.TestClosed += CloseTestPageView;
@@ -275,6 +275,13 @@ namespace AllaNia.Zoom
             GetDrawings($"p_{pageNumber}");
         }
 
+        private void GotoPage(int pageNumber)
+        {
+            if (pageNumber > Book.BookInfo.LastPage || pageNumber <= Book.BookInfo.FirstPage) return;
+            SaveDrawings($"p_{App.ToolContext.CurrentBook.CurrentPage}");
+            OpenBookPage(pageNumber);
+        }
+
         public void GetNextPage()
         {
             // In test mode, Next and Previous move between questions instead of pages.
@@ -365,6 +372,7 @@ namespace AllaNia.Zoom
         private void CloseCropPage()
         {
             Children.Remove(cropPage);
+            App.ToolContext.ClearScreen();
             // OpenBookPage centers the zoom, so the saved matrix has to be applied after it.
             OpenBookPage(App.ToolContext.CurrentBook.CurrentPage);
             zoomControl.setZoomFromMatrix(_tempPageMatrix);
