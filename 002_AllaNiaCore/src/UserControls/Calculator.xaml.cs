@@ -61,7 +61,7 @@ namespace AllaNia.Core.UserControls
         private void EditDeleteLast_Click(object sender, RoutedEventArgs e)
         {
             Entry.Text = Entry.Text.Substring(0, Entry.Text.Length - 1);
-            if (String.IsNullOrEmpty(Entry.Text))
+            if (String.IsNullOrEmpty(Entry.Text) || Entry.Text == "-")
             {
                 Entry.Text = "0";
             }
@@ -262,7 +262,7 @@ namespace AllaNia.Core.UserControls
         }
 
         /// <summary>
-        /// The separator is appended as is. After a result, the entry restarts from "0", so the
+        /// The separator is appended as is, unless the entry already has one. After a result, the entry restarts from "0", so the
         /// entry becomes "0" followed by the separator.
         /// </summary>
         private void NumberDecimalDot_Click(object sender, RoutedEventArgs e)
@@ -272,7 +272,10 @@ namespace AllaNia.Core.UserControls
                 Entry.Text = "0";
                 _operator = SecondArgumentAction.None;
             }
-            Entry.Text = Entry.Text + _decimalDelimiter;
+            if (!Entry.Text.Contains(_decimalDelimiter))
+            {
+                Entry.Text = Entry.Text + _decimalDelimiter;
+            }
         }
 
         /// <summary>
@@ -281,9 +284,9 @@ namespace AllaNia.Core.UserControls
         /// </summary>
         private void CalculateNegate_Click(object sender, RoutedEventArgs e)
         {
-            _value = Convert.ToDouble(Entry.Text);
-            _value = -_value;
-            Entry.Text = Convert.ToString(_value);
+            double buffer = Convert.ToDouble(Entry.Text);
+            buffer = -buffer;
+            Entry.Text = Convert.ToString(buffer);
         }
 
         /// <summary>
@@ -531,7 +534,7 @@ namespace AllaNia.Core.UserControls
             // The entry is truncated to an int, so 5.9 is treated as 5. 5 gives 1*2*3*4*5 = 120. 0
             // gives an empty range and so the seed value 1.0. The result is accumulated in double,
             // so large inputs give infinity and not an integer overflow.
-            buffer = Enumerable.Range(1, (int) buffer).Aggregate(1.0, (p, item) => p*item);
+            buffer = (int) buffer < 0 ? Double.NaN : Enumerable.Range(1, (int) buffer).Aggregate(1.0, (p, item) => p*item);
             Entry.Text = Convert.ToString(buffer);
             _operator = SecondArgumentAction.Clear;
         }
@@ -637,7 +640,10 @@ namespace AllaNia.Core.UserControls
         /// </summary>
         private void _MouseLeftButtonDown(object sender, MouseButtonEventArgs e)
         {
-            this.DragMove();
+            if (e.LeftButton == MouseButtonState.Pressed)
+            {
+                this.DragMove();
+            }
         }
 
         #endregion ОБРАБОТЧИКИ СОБЫТИЙ
