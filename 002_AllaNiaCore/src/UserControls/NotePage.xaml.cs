@@ -148,16 +148,19 @@ namespace AllaNia.Core.UserControls
                     || c.DrawingFileName == drawingFileName
                 );
 
+            var index = _currentIndex;
+            // When the shown page is removed, the index moves past the end so the setter does not
+            // save the canvas under the page that takes its place.
+            if (BlankPageList.IndexOf(removePage) == index) _currentIndex = BlankPageList.Count;
+
             BlankPageList.Remove(removePage);
 
             // After a removal the previous page becomes current; when the first page was removed,
             // the new first page takes its place, and when the list is empty a fresh blank page is
             // added so the window always holds at least one page.
-            if (BlankPageIndexNow > 0)
+            if (index > 0)
             {
-                // The decrement runs through the property setter, so the save event fires for the
-                // index that was current before the decrement.
-                BlankPageIndexNow--;
+                BlankPageIndexNow = index - 1;
                 LoadPageEventHandler?.Invoke(BlankPageList[BlankPageIndexNow]);
                 return;
             }
