@@ -154,6 +154,7 @@ namespace AllaNia.Core.UserControls
         private void soundPlayer_Unloaded(object sender, RoutedEventArgs e)
         {
             // Clearing the source releases the media when the control leaves the visual tree.
+            _timer.Stop();
             media.Source = null;
         }
 
@@ -177,6 +178,7 @@ namespace AllaNia.Core.UserControls
                 // Play is requested before StartEndPosition is parsed, so at this point the start
                 // offset is still 0; the range start is applied by the position set below.
                 ChangePlayerStatus(MediaStatus.Play);
+                if (_status == MediaStatus.Play) _timer.Start();
 
                 // The range is used only when the string parses; otherwise both positions stay 0
                 // and the clip plays as if no range were set.
