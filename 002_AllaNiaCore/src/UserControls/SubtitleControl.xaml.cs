@@ -87,9 +87,9 @@ namespace AllaNia.Core.UserControls
 
         public void ChangeFontSize(bool isIncrease, int change = 2)
         {
-            // No lower bound is applied, so repeated decreases can bring the size to zero or
-            // below.
-            txtSubtitle.FontSize = isIncrease ? txtSubtitle.FontSize + change : txtSubtitle.FontSize - change;
+            // A change that would bring the size to zero or below is ignored.
+            var newSize = isIncrease ? txtSubtitle.FontSize + change : txtSubtitle.FontSize - change;
+            if (newSize > 0) txtSubtitle.FontSize = newSize;
         }
     }
 }
