@@ -144,6 +144,7 @@ namespace AllaNia.Core.UserControls
             catch (Exception exception)
             {
                 CommonService.ShowMessage(exception.Message, "", "E171");
+                media.LoadedBehavior = MediaState.Manual;
                 media.Stop();
                 _status = MediaStatus.Stop;
             }
