@@ -286,6 +286,10 @@ Public Class AcPretRegNew
         Next
         ' The loop writes a group only when the next key appears, so the last group is written
         ' here.
+        If Newrowflg = False Then
+            MsgBox("No records found")
+            Exit Sub
+        End If
         Slno += 1
         If OptBill.Checked = True Then
             DbService1.Url = m_URL
@@ -593,7 +597,7 @@ Public Class AcPretRegNew
         ' Rtf, Mht, Text. Reordering the items changes which format each index exports.
         If CmbExport.SelectedIndex = 0 Then
             SaveFileDialog1.DefaultExt = "xlsx"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             filepath = SaveFileDialog1.FileName
             ' Schflg takes precedence over LedFlg. With neither flag set, the main grid is
             ' exported.
@@ -606,7 +610,7 @@ Public Class AcPretRegNew
             End If
         ElseIf CmbExport.SelectedIndex = 1 Then
             SaveFileDialog1.DefaultExt = "xls"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             filepath = SaveFileDialog1.FileName
             If Schflg = True Then
                 SchView.ExportToXls(filepath)
@@ -617,7 +621,7 @@ Public Class AcPretRegNew
             End If
         ElseIf CmbExport.SelectedIndex = 2 Then
             SaveFileDialog1.DefaultExt = "PDF"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             filepath = SaveFileDialog1.FileName
             If Schflg = True Then
                 SchView.ExportToPdf(filepath)
@@ -628,7 +632,7 @@ Public Class AcPretRegNew
             End If
         ElseIf CmbExport.SelectedIndex = 3 Then
             SaveFileDialog1.DefaultExt = "Docx"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             filepath = SaveFileDialog1.FileName
             If Schflg = True Then
                 SchView.ExportToDocx(filepath)
@@ -639,7 +643,7 @@ Public Class AcPretRegNew
             End If
         ElseIf CmbExport.SelectedIndex = 4 Then
             SaveFileDialog1.DefaultExt = "HTML"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             filepath = SaveFileDialog1.FileName
             If Schflg = True Then
                 SchView.ExportToHtml(filepath)
@@ -650,7 +654,7 @@ Public Class AcPretRegNew
             End If
         ElseIf CmbExport.SelectedIndex = 5 Then
             SaveFileDialog1.DefaultExt = "CSV"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             filepath = SaveFileDialog1.FileName
             If Schflg = True Then
                 SchView.ExportToCsv(filepath)
@@ -661,7 +665,7 @@ Public Class AcPretRegNew
             End If
         ElseIf CmbExport.SelectedIndex = 6 Then
             SaveFileDialog1.DefaultExt = "RTF"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             filepath = SaveFileDialog1.FileName
             If Schflg = True Then
                 SchView.ExportToRtf(filepath)
@@ -673,7 +677,7 @@ Public Class AcPretRegNew
 
         ElseIf CmbExport.SelectedIndex = 7 Then
             SaveFileDialog1.DefaultExt = "MHT"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             filepath = SaveFileDialog1.FileName
             If Schflg = True Then
                 SchView.ExportToMht(filepath)
@@ -685,7 +689,7 @@ Public Class AcPretRegNew
 
         ElseIf CmbExport.SelectedIndex = 8 Then
             SaveFileDialog1.DefaultExt = "TXT"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             filepath = SaveFileDialog1.FileName
             If Schflg = True Then
                 SchView.ExportToText(filepath)
