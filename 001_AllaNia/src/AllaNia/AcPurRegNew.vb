@@ -369,6 +369,7 @@ Public Class AcPurRegNew
                 LblBc.Text = Brdata.Brnm
             End If
         Catch ex As Exception
+            e.Cancel = True
         End Try
     End Sub
     Dim Ccol As Integer
@@ -534,7 +535,7 @@ Public Class AcPurRegNew
         ' format is written.
         If CmbExport.SelectedIndex = 0 Then
             SaveFileDialog1.DefaultExt = "xlsx"
-            SaveFileDialog1.ShowDialog() : fileName = SaveFileDialog1.FileName
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub Else fileName = SaveFileDialog1.FileName
             ' Schflg and LedFlg decide whether SchView, LedView or GridView1 is exported.
             If Schflg = True Then
                 SchView.ExportToXlsx(fileName)
@@ -545,7 +546,7 @@ Public Class AcPurRegNew
             End If
         ElseIf CmbExport.SelectedIndex = 1 Then
             SaveFileDialog1.DefaultExt = "xls"
-            SaveFileDialog1.ShowDialog() : fileName = SaveFileDialog1.FileName
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub Else fileName = SaveFileDialog1.FileName
             If Schflg = True Then
                 SchView.ExportToXls(fileName)
             ElseIf LedFlg = True Then
@@ -555,7 +556,7 @@ Public Class AcPurRegNew
             End If
         ElseIf CmbExport.SelectedIndex = 2 Then
             SaveFileDialog1.DefaultExt = "PDF"
-            SaveFileDialog1.ShowDialog() : fileName = SaveFileDialog1.FileName
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub Else fileName = SaveFileDialog1.FileName
             If Schflg = True Then
                 SchView.ExportToPdf(fileName)
             ElseIf LedFlg = True Then
@@ -565,7 +566,7 @@ Public Class AcPurRegNew
             End If
         ElseIf CmbExport.SelectedIndex = 3 Then
             SaveFileDialog1.DefaultExt = "Docx"
-            SaveFileDialog1.ShowDialog() : fileName = SaveFileDialog1.FileName
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub Else fileName = SaveFileDialog1.FileName
             If Schflg = True Then
                 SchView.ExportToDocx(fileName)
             ElseIf LedFlg = True Then
@@ -575,7 +576,7 @@ Public Class AcPurRegNew
             End If
         ElseIf CmbExport.SelectedIndex = 4 Then
             SaveFileDialog1.DefaultExt = "HTML"
-            SaveFileDialog1.ShowDialog() : fileName = SaveFileDialog1.FileName
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub Else fileName = SaveFileDialog1.FileName
             If Schflg = True Then
                 SchView.ExportToHtml(fileName)
             ElseIf LedFlg = True Then
@@ -585,7 +586,7 @@ Public Class AcPurRegNew
             End If
         ElseIf CmbExport.SelectedIndex = 5 Then
             SaveFileDialog1.DefaultExt = "CSV"
-            SaveFileDialog1.ShowDialog() : fileName = SaveFileDialog1.FileName
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub Else fileName = SaveFileDialog1.FileName
             If Schflg = True Then
                 SchView.ExportToCsv(fileName)
             ElseIf LedFlg = True Then
@@ -595,7 +596,7 @@ Public Class AcPurRegNew
             End If
         ElseIf CmbExport.SelectedIndex = 6 Then
             SaveFileDialog1.DefaultExt = "RTF"
-            SaveFileDialog1.ShowDialog() : fileName = SaveFileDialog1.FileName
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub Else fileName = SaveFileDialog1.FileName
             If Schflg = True Then
                 SchView.ExportToRtf(fileName)
             ElseIf LedFlg = True Then
@@ -605,7 +606,7 @@ Public Class AcPurRegNew
             End If
         ElseIf CmbExport.SelectedIndex = 7 Then
             SaveFileDialog1.DefaultExt = "MHT"
-            SaveFileDialog1.ShowDialog() : fileName = SaveFileDialog1.FileName
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub Else fileName = SaveFileDialog1.FileName
             If Schflg = True Then
                 SchView.ExportToMht(fileName)
             ElseIf LedFlg = True Then
@@ -615,7 +616,7 @@ Public Class AcPurRegNew
             End If
         ElseIf CmbExport.SelectedIndex = 8 Then
             SaveFileDialog1.DefaultExt = "TXT"
-            SaveFileDialog1.ShowDialog() : fileName = SaveFileDialog1.FileName
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub Else fileName = SaveFileDialog1.FileName
             If Schflg = True Then
                 SchView.ExportToText(fileName)
             ElseIf LedFlg = True Then
