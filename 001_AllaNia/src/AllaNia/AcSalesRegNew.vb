@@ -469,8 +469,11 @@ Public Class AcSalesRegNew
     End Sub
     Private Sub BtnGenerate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnOk.Click
         BtnOk.Enabled = False
-        Load_Details()
-        BtnOk.Enabled = True
+        Try
+            Load_Details()
+        Finally
+            BtnOk.Enabled = True
+        End Try
 
     End Sub
     Private Sub btnexit_Click(sender As Object, e As System.EventArgs) Handles BtnClose.Click
@@ -504,6 +507,7 @@ Public Class AcSalesRegNew
             End If
             LblBc.Text = Brdata.Brnm
         Catch
+            e.Cancel = True
         End Try
 
     End Sub
@@ -735,7 +739,7 @@ Public Class AcSalesRegNew
         ' Mht, Text). Reordering that list changes what each choice exports.
         If CmbExport.SelectedIndex = 0 Then
             SaveFileDialog1.DefaultExt = "xlsx"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
 
             sFilepath = SaveFileDialog1.FileName
             ' Schflg and LedFlg select SchView or LedView. With both False, GridView1 is exported.
@@ -751,7 +755,7 @@ Public Class AcSalesRegNew
         ElseIf CmbExport.SelectedIndex = 1 Then
             SaveFileDialog1.DefaultExt = "xls"
 
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             sFilepath = SaveFileDialog1.FileName
             If Schflg = True Then
                 SchView.ExportToXls(sFilepath)
@@ -766,7 +770,7 @@ Public Class AcSalesRegNew
 
             SaveFileDialog1.DefaultExt = "PDF"
 
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
 
             sFilepath = SaveFileDialog1.FileName
             If Schflg = True Then
@@ -780,7 +784,7 @@ Public Class AcSalesRegNew
         ElseIf CmbExport.SelectedIndex = 3 Then
             SaveFileDialog1.DefaultExt = "Docx"
 
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
 
             sFilepath = SaveFileDialog1.FileName
             If Schflg = True Then
@@ -795,7 +799,7 @@ Public Class AcSalesRegNew
 
             SaveFileDialog1.DefaultExt = "HTML"
 
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
 
             sFilepath = SaveFileDialog1.FileName
             If Schflg = True Then
@@ -809,7 +813,7 @@ Public Class AcSalesRegNew
         ElseIf CmbExport.SelectedIndex = 5 Then
             SaveFileDialog1.DefaultExt = "CSV"
 
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
 
             sFilepath = SaveFileDialog1.FileName
             If Schflg = True Then
@@ -823,7 +827,7 @@ Public Class AcSalesRegNew
         ElseIf CmbExport.SelectedIndex = 6 Then
             SaveFileDialog1.DefaultExt = "RTF"
 
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
 
             sFilepath = SaveFileDialog1.FileName
             If Schflg = True Then
@@ -837,7 +841,7 @@ Public Class AcSalesRegNew
         ElseIf CmbExport.SelectedIndex = 7 Then
             SaveFileDialog1.DefaultExt = "MHT"
 
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
 
             sFilepath = SaveFileDialog1.FileName
             If Schflg = True Then
@@ -851,7 +855,7 @@ Public Class AcSalesRegNew
         ElseIf CmbExport.SelectedIndex = 8 Then
             SaveFileDialog1.DefaultExt = "TXT"
 
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
 
             sFilepath = SaveFileDialog1.FileName
             If Schflg = True Then
