@@ -431,9 +431,11 @@ Public Class AcSalesRetRegNew
         BtnOk.Enabled = False
 
 
-        Call Load_Details()
-
-        BtnOk.Enabled = True
+        Try
+            Call Load_Details()
+        Finally
+            BtnOk.Enabled = True
+        End Try
 
     End Sub
 
@@ -668,7 +670,7 @@ Public Class AcSalesRetRegNew
         SaveFileDialog1.FileName = "DAYBOOK"
         If CmbExport.SelectedIndex = 0 Then
             SaveFileDialog1.DefaultExt = "xlsx"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             sfile = SaveFileDialog1.FileName
             If Schflg Then
                 SchView.ExportToXlsx(sfile)
@@ -679,7 +681,7 @@ Public Class AcSalesRetRegNew
             End If
         ElseIf CmbExport.SelectedIndex = 1 Then
             SaveFileDialog1.DefaultExt = "xls"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             sfile = SaveFileDialog1.FileName
             If Schflg Then
                 SchView.ExportToXls(sfile)
@@ -690,7 +692,7 @@ Public Class AcSalesRetRegNew
             End If
         ElseIf CmbExport.SelectedIndex = 2 Then
             SaveFileDialog1.DefaultExt = "PDF"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             sfile = SaveFileDialog1.FileName
             If Schflg Then
                 SchView.ExportToPdf(sfile)
@@ -701,7 +703,7 @@ Public Class AcSalesRetRegNew
             End If
         ElseIf CmbExport.SelectedIndex = 3 Then
             SaveFileDialog1.DefaultExt = "Docx"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             sfile = SaveFileDialog1.FileName
             If Schflg Then
                 SchView.ExportToDocx(sfile)
@@ -712,7 +714,7 @@ Public Class AcSalesRetRegNew
             End If
         ElseIf CmbExport.SelectedIndex = 4 Then
             SaveFileDialog1.DefaultExt = "HTML"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             sfile = SaveFileDialog1.FileName
             If Schflg Then
                 SchView.ExportToHtml(sfile)
@@ -723,7 +725,7 @@ Public Class AcSalesRetRegNew
             End If
         ElseIf CmbExport.SelectedIndex = 5 Then
             SaveFileDialog1.DefaultExt = "CSV"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             sfile = SaveFileDialog1.FileName
             If Schflg Then
                 SchView.ExportToCsv(sfile)
@@ -734,7 +736,7 @@ Public Class AcSalesRetRegNew
             End If
         ElseIf CmbExport.SelectedIndex = 6 Then
             SaveFileDialog1.DefaultExt = "RTF"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             sfile = SaveFileDialog1.FileName
             If Schflg Then
                 SchView.ExportToRtf(sfile)
@@ -745,7 +747,7 @@ Public Class AcSalesRetRegNew
             End If
         ElseIf CmbExport.SelectedIndex = 7 Then
             SaveFileDialog1.DefaultExt = "MHT"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             sfile = SaveFileDialog1.FileName
             If Schflg Then
                 SchView.ExportToMht(sfile)
@@ -756,7 +758,7 @@ Public Class AcSalesRetRegNew
             End If
         ElseIf CmbExport.SelectedIndex = 8 Then
             SaveFileDialog1.DefaultExt = "TXT"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             sfile = SaveFileDialog1.FileName
             If Schflg Then
                 SchView.ExportToText(sfile)
