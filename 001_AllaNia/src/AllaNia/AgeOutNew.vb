@@ -301,15 +301,15 @@ Public Class AgeOutNew
                 ' Summary rows are written only when the running outstanding is non-zero.
                 If Tout <> 0 Then
                     Code_Total()
-                    Tout = 0
-                    Tamt = 0
-                    Tbal1 = 0
-                    Tbal2 = 0
-                    Tbal3 = 0
-                    Tbal4 = 0
-                    Tbal5 = 0
-                    Tbal6 = 0
                 End If
+                Tout = 0
+                Tamt = 0
+                Tbal1 = 0
+                Tbal2 = 0
+                Tbal3 = 0
+                Tbal4 = 0
+                Tbal5 = 0
+                Tbal6 = 0
                 Des = Trim(RnullS(r("ac_nm"))) & " " & Trim(RnullS(r("ac_pl")))
                 PPcod = Trim(RnullS(r("ac_cod")))
             Else
@@ -458,6 +458,7 @@ Public Class AgeOutNew
 
         ' Each bracket gets a sum in both the group footer and the view footer. With m_IDecpos = 2
         ' the format is "{0:n2}", so 1234.5 shows as 1,234.50 under the current culture.
+        GridView1.GroupSummary.Clear()
         Dim item1 As DevExpress.XtraGrid.GridGroupSummaryItem = New DevExpress.XtraGrid.GridGroupSummaryItem()
         item1.FieldName = "Amount"
         item1.SummaryType = DevExpress.Data.SummaryItemType.Sum
@@ -587,8 +588,11 @@ Public Class AgeOutNew
         Dt.WriteXml(sw)
         BcString = sw.ToString
         BtnOk.Enabled = False
-        Load_Details()
-        BtnOk.Enabled = True
+        Try
+            Load_Details()
+        Finally
+            BtnOk.Enabled = True
+        End Try
 
 
     End Sub
@@ -734,7 +738,7 @@ Public Class AgeOutNew
 
         Try
             ' Zero values in the four columns named here are shown blank rather than as 0.
-            If e.Column.Name = "ColBAL1" Or e.Column.Name = "ColBAL2" Or e.Column.Name = "ColBAL3" Or e.Column.Name = "ColBAL4" Then
+            If e.Column.FieldName = "BAL1" Or e.Column.FieldName = "BAL2" Or e.Column.FieldName = "BAL3" Or e.Column.FieldName = "BAL4" Then
                 If rnull(e.Value) = 0 Then
                     e.DisplayText = ""
                 End If
@@ -808,7 +812,7 @@ Public Class AgeOutNew
 
         If CmbExport.SelectedIndex = 0 Then
             SaveFileDialog1.DefaultExt = "xlsx"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             FName = SaveFileDialog1.FileName
             If Schflg = True Then
                 SchView.ExportToXlsx(FName)
@@ -820,7 +824,7 @@ Public Class AgeOutNew
 
         ElseIf CmbExport.SelectedIndex = 1 Then
             SaveFileDialog1.DefaultExt = "xls"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             FName = SaveFileDialog1.FileName
             If Schflg = True Then
                 SchView.ExportToXls(FName)
@@ -833,7 +837,7 @@ Public Class AgeOutNew
 
         ElseIf CmbExport.SelectedIndex = 2 Then
             SaveFileDialog1.DefaultExt = "PDF"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             FName = SaveFileDialog1.FileName
             If Schflg = True Then
                 SchView.ExportToPdf(FName)
@@ -846,7 +850,7 @@ Public Class AgeOutNew
 
         ElseIf CmbExport.SelectedIndex = 3 Then
             SaveFileDialog1.DefaultExt = "Docx"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             FName = SaveFileDialog1.FileName
             If Schflg = True Then
                 SchView.ExportToDocx(FName)
@@ -859,7 +863,7 @@ Public Class AgeOutNew
 
         ElseIf CmbExport.SelectedIndex = 4 Then
             SaveFileDialog1.DefaultExt = "HTML"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             FName = SaveFileDialog1.FileName
             If Schflg = True Then
                 SchView.ExportToHtml(FName)
@@ -871,7 +875,7 @@ Public Class AgeOutNew
 
         ElseIf CmbExport.SelectedIndex = 5 Then
             SaveFileDialog1.DefaultExt = "CSV"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             FName = SaveFileDialog1.FileName
             If Schflg = True Then
                 SchView.ExportToCsv(FName)
@@ -883,7 +887,7 @@ Public Class AgeOutNew
 
         ElseIf CmbExport.SelectedIndex = 6 Then
             SaveFileDialog1.DefaultExt = "RTF"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             FName = SaveFileDialog1.FileName
             If Schflg = True Then
                 SchView.ExportToRtf(FName)
@@ -895,7 +899,7 @@ Public Class AgeOutNew
 
         ElseIf CmbExport.SelectedIndex = 7 Then
             SaveFileDialog1.DefaultExt = "MHT"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             FName = SaveFileDialog1.FileName
             If Schflg = True Then
                 SchView.ExportToMht(FName)
@@ -908,7 +912,7 @@ Public Class AgeOutNew
 
         ElseIf CmbExport.SelectedIndex = 8 Then
             SaveFileDialog1.DefaultExt = "TXT"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             FName = SaveFileDialog1.FileName
             If Schflg = True Then
                 SchView.ExportToText(FName)
