@@ -347,6 +347,7 @@ EventExitSub:
                     KtFlex1.TextMatrix(KtFlex1.Row, 4) = Val(KtFlex1.CtlText)
                 End If
                 TxtPc.Text = RnullS(KtFlex1.TextMatrix(KtFlex1.Row, 1))
+                Prodatafn.GetProMasCONPRICE(Trim(TxtCucod.Text), TxtPc.Text, Format(m_Date, "yyyy-MM-dd"), Prodata)
                 Qty = rnull(KtFlex1.TextMatrix(KtFlex1.Row, 4))
                 Showstock(IIf(Qty >= 0, 1, 0), 0)
                 FraStock.Visible = True
@@ -361,6 +362,7 @@ EventExitSub:
         If KtFlex1.Col = 1 Then
             ' Column 1 accepts a barcode or code. The price lookup uses the customer code and
             ' m_Date, so a contract price can apply.
+            Stid = 0
             TxtPc.Text = Prodatafn.GetBarcode(Trim(RnullS(KtFlex1.TextMatrix(KtFlex1.Row, 1))), Stid, Trim(txtBranch.Text))
             Prodatafn.GetProMasCONPRICE(Trim(TxtCucod.Text), TxtPc.Text, Format(m_Date, "yyyy-MM-dd"), Prodata)
             KtFlex1.CtlText = TxtPc.Text
@@ -420,9 +422,8 @@ EventExitSub:
             ' This is recorded after the comparison above so the next validation of this row can
             ' tell whether the code changed.
             KtFlex1.TextMatrix(KtFlex1.Row, 18) = Trim(RnullS(TxtPc.Text))
-            ' Stid is a form field that keeps the batch last picked in DgStock. A later product
-            ' validated in column 1 therefore passes that value to GetBarcode and gets it in
-            ' column 11.
+            ' Stid is a form field that keeps the batch last picked in DgStock. It is cleared
+            ' before GetBarcode, so column 11 gets only the value GetBarcode gives for this code.
             KtFlex1.TextMatrix(KtFlex1.Row, 11) = Stid
             KtFlex1.TextMatrix(KtFlex1.Row, 12) = Prodata.CPm_Inv
             ' Quantity plus free quantity picks the Showstock option: 1 for zero or more, 0 for
@@ -810,12 +811,13 @@ eventexitsub:
                 Exit Sub
             Else
                 LblBranch.Text = BRdata.Brnm
+                Dim BrChanged As Boolean = Val(txtBranch.Tag) <> Val(BRdata.Brid)
                 txtBranch.Tag = BRdata.Brid
 
                 m_Stockcheck = BRdata.StockCheck
                 ' Changing the branch starts a new job: the entries are cleared and a new number
                 ' is drawn for that branch.
-                Call BtnAdd_Click(Me, e)
+                If BrChanged Then Call BtnAdd_Click(Me, e)
             End If
         Catch ex As Exception
         End Try
@@ -902,14 +904,14 @@ eventexitsub:
         Call ClearAll()
     End Sub
 
-    Private Sub TxtFrom_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub TxtFrom_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TxtJobNo.KeyDown
         If e.KeyCode = Keys.F3 Then
             m_srchJOBMAS(TxtJobNo)
             SendKeys.Send("{tab}")
         End If
     End Sub
 
-    Private Sub TxtFrom_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+    Private Sub TxtFrom_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtJobNo.Validating
         If ActiveControl Is BtnAdd Or ActiveControl Is BtnEdit Or ActiveControl Is BtnExit Or ActiveControl Is txtBranch Then
             Exit Sub
         End If
@@ -957,7 +959,7 @@ eventexitsub:
             ' For an unknown rep: cancel, open the search, and tab on if the search returned a
             ' code.
             If Repdata.CRM_EXIST = False Then
-                e.Cancel = True
+                If e IsNot Nothing Then e.Cancel = True
                 m_srchRepMas(TxtRc)
                 If Len(Trim(TxtRc.Text)) <> 0 Then SendKeys.Send("{tab}")
             Else
@@ -1168,7 +1170,7 @@ eventexitsub:
             If Drv <> rnull(rw!st_Nrt) Then
                 Multirate = True
             End If
-            Drv = rnull(rw!ST_SRT)
+            Drv = rnull(rw!ST_NRT)
             TUstock = TUstock + rnull(rw!ST_QTY)
             ' St tracks the lowest ST_NRT. Because 0 also means "none yet", a zero cost only
             ' sticks when it is the last batch read.
@@ -1179,7 +1181,7 @@ eventexitsub:
             End With
 Vadddet:
         Next
-        LblStock.Text = TransformN(Tstock, 8, 0, True)
+        LblStock.Text = TransformN(TUstock, 8, 0, True)
         ' When the row's code equals column 28, the quantity in column 27 is added to the
         ' available stock.
         If Trim(RnullS(KtFlex1.TextMatrix(KtFlex1.Row, 1))) = Trim(RnullS(KtFlex1.TextMatrix(KtFlex1.Row, 28))) Then
