@@ -77,7 +77,7 @@ Public Class BRBALNEW
             LblBc.Text = Brdata.Bunm
 
         Catch ex As System.Exception
-
+            If e IsNot Nothing Then e.Cancel = True
         End Try
 
     End Sub
