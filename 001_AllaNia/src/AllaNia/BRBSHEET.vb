@@ -69,13 +69,15 @@ Public Class BRBSHEET
             BrdataFn.GetBunit(Val(txtBc.Text), Brdata)
             If Brdata.BuExits = False Then
                 ' An unknown unit keeps focus in the box until a valid code is entered. Lookup
-                ' errors are swallowed.
+                ' errors are reported and also keep focus in the box.
                 e.Cancel = True
                 Exit Sub
             End If
             LblBc.Text = Brdata.Bunm
-        Catch
-
+        Catch ex As Exception
+            LblBc.Text = ""
+            MsgBox(ex.Message)
+            If e IsNot Nothing Then e.Cancel = True
         End Try
     End Sub
 
