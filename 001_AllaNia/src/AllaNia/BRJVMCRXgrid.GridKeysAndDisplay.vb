@@ -113,7 +113,7 @@ AcLookup:
                 If GridView2.FocusedColumn.Name = "colPCentre" Then
                     TxtPc.Text = RnullS(GridView2.GetRowCellValue(GridView2.FocusedRowHandle, "PCentre"))
                     m_SrchPROFIT(TxtPc)
-                    ' The loop ends only when the code is found or TxtPc is empty.
+                    ' The loop ends after one lookup, whether or not the code is found.
                     Do
                         GridView2.SetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns("PCentre"), TxtPc.Text)
                         GridView2.RefreshRow(GridView2.FocusedRowHandle)
@@ -121,6 +121,7 @@ AcLookup:
                         If Not Profitdata.PrExists Then
                             If Trim(TxtPc.Text) <> "" Then
                                 GridView2.SetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns("PCentre"), TxtPc.Text)
+                                Exit Do
                             Else
                                 Exit Do
                             End If
@@ -133,6 +134,7 @@ AcLookup:
                 End If
             End If
         Catch ex As Exception
+            MsgBox(ex.Message)
 
         End Try
     End Sub
@@ -141,18 +143,18 @@ AcLookup:
     ''' <summary>
     ''' Remark is cut to its first 100 characters and RefNo to 25 once their trimmed length passes
     ''' those limits. For example, a 130-character remark keeps characters 1 to 100. The value is
-    ''' written to the focused row.
+    ''' written to the row whose cell is being displayed.
     ''' </summary>
     Private Sub GridView2_CustomColumnDisplayText(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.CustomColumnDisplayTextEventArgs) Handles GridView2.CustomColumnDisplayText
         Try
             If e.Column.Name = "colRemark" Then
                 If Len(Trim(RnullS(e.Value))) > 100 Then
-                    GridView2.SetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns("Remark"), Mid(RnullS(e.Value), 1, 100))
+                    GridView2.SetRowCellValue(GridView2.GetRowHandle(e.ListSourceRowIndex), GridView2.Columns("Remark"), Mid(RnullS(e.Value), 1, 100))
                 End If
             End If
             If e.Column.Name = "colRefNo" Then
                 If Len(Trim(RnullS(e.Value))) > 25 Then
-                    GridView2.SetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns("RefNo"), Mid(RnullS(e.Value), 1, 25))
+                    GridView2.SetRowCellValue(GridView2.GetRowHandle(e.ListSourceRowIndex), GridView2.Columns("RefNo"), Mid(RnullS(e.Value), 1, 25))
                 End If
             End If
         Catch ex As Exception
