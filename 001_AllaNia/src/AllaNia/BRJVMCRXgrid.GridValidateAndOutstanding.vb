@@ -120,12 +120,14 @@ Partial Public Class BRJVMCRXgrid
                         ' The absolute balance is shown with a side suffix. A negative Clb shows
                         ' as credit and zero or positive as debit, so Clb = -1500 shows 1500
                         ' followed by " Cr".
+                        AcdataFn.GetAcmas(Trim(RnullS(GridView2.GetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns("AcCode")))), Acdata, DbService1)
                         Lblgridbal.Text = Acdata.Acnm + " " & Trim(TransformN(System.Math.Abs(Clb), 13, m_IDecpos, True, "")) & IIf(Clb < 0, " Cr", " Dr")
                     End If
                 End If
             End If
         Catch ex As Exception
-
+            MsgBox(ex.Message)
+            e.Valid = False
         End Try
 
     End Sub
@@ -193,10 +195,10 @@ Partial Public Class BRJVMCRXgrid
             If e.ColumnIndex <> 6 Then Exit Sub
             If Trim(RnullS(DgvOut.Rows(e.RowIndex).Cells("Select").Value)) = "True" Then
 
-                DgvOut.CurrentRow.Cells("adjamt").Value = TransformN(rnull(DgvOut.CurrentRow.Cells("billamt").Value), 15, m_IDecpos, True, "")
+                DgvOut.Rows(e.RowIndex).Cells("adjamt").Value = TransformN(rnull(DgvOut.Rows(e.RowIndex).Cells("billamt").Value), 15, m_IDecpos, True, "")
             Else
-                DgvOut.CurrentRow.Cells("adjamt").Value = 0
-                DgvOut.CurrentRow.Cells("disamt").Value = 0
+                DgvOut.Rows(e.RowIndex).Cells("adjamt").Value = 0
+                DgvOut.Rows(e.RowIndex).Cells("disamt").Value = 0
             End If
 
         Catch ex As Exception
