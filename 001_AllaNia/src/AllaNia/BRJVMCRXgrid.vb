@@ -26,7 +26,7 @@ Partial Public Class BRJVMCRXgrid
                 ' amounts sum to 0 is dropped, so clearing a row removes its earlier allocation.
                 If rnull(Newrow.Cells("adjamt").Value) + rnull(Newrow.Cells("disamt").Value) <> 0 Then
                     Try
-                        Call RctDataFn.AddMHashcol("M1", Val(Txtvou.Text), CStr(ComputerName()), slno, RnullS(Newrow.Cells("billno").Value), CDate(Newrow.Cells("billdt").Value), rnull(Newrow.Cells("adjamt").Value), rnull(Newrow.Cells("disamt").Value), 0, 0, Code, RnullS(Newrow.Cells("bc").Value), rnull(Newrow.Cells("acid").Value), rnull(Newrow.Cells("brid").Value), DbService1)
+                        Call RctDataFn.AddMHashcol("M1", Val(Txtvou.Text), CStr(ComputerName()), slno, RnullS(Newrow.Cells("billno").Value), Date.ParseExact(Trim(RnullS(Newrow.Cells("billdt").Value)), "dd/MM/yyyy", System.Globalization.CultureInfo.CurrentCulture), rnull(Newrow.Cells("adjamt").Value), rnull(Newrow.Cells("disamt").Value), 0, 0, Code, RnullS(Newrow.Cells("bc").Value), rnull(Newrow.Cells("acid").Value), rnull(Newrow.Cells("brid").Value), DbService1)
                     Catch ex As Exception
                         ' A failed row is reported and skipped; the remaining rows are still
                         ' saved.
@@ -36,6 +36,8 @@ Partial Public Class BRJVMCRXgrid
             Next Newrow
             ColGrid.Tag = ""
         Catch
+            ColGrid.Tag = ""
+            MessageBox.Show(Err.Description)
         End Try
     End Sub
     ''' <summary>
@@ -186,6 +188,9 @@ NextRowNot:
             RtcOUtdt.Columns.Add(New DataColumn("bc", GetType(String)))
             RtcOUtdt.Columns.Add(New DataColumn("acid", GetType(String)))
             RtcOUtdt.Columns.Add(New DataColumn("brid", GetType(String)))
+            RtcOUtdt.Columns.Add(New DataColumn("Avno", GetType(String)))
+            RtcOUtdt.Columns.Add(New DataColumn("Avtyp", GetType(String)))
+            RtcOUtdt.Columns.Add(New DataColumn("Asn", GetType(Double)))
         Catch
         End Try
     End Sub
@@ -298,6 +303,7 @@ NextRowNot:
             SendKeys.Send("{Tab}")
             SendKeys.Send("{Tab}")
         Catch
+            MessageBox.Show(Err.Description)
         End Try
     End Sub
 
