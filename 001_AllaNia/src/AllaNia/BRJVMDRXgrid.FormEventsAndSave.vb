@@ -113,6 +113,7 @@ Partial Public Class BRJVMDRXgrid
                 LblCashbal.Text = Trim(TransformN(Math.Abs(Clb), 13, m_IDecpos, True, "")) + IIf(Clb < 0, " Cr", " Dr")
             End If
         Catch ex As Exception
+            If e IsNot Nothing Then e.Cancel = True
         End Try
     End Sub
 
@@ -133,6 +134,7 @@ Partial Public Class BRJVMDRXgrid
             ' The Tag keeps the branch id. SaveData reads it back with Val.
             LblBc.Text = Brdata.Brnm : TxtBc.Tag = Brdata.Brid
         Catch ex As Exception
+            If e IsNot Nothing Then e.Cancel = True
         End Try
 
     End Sub
@@ -167,7 +169,9 @@ Partial Public Class BRJVMDRXgrid
             ' Save is disabled before saving so a second click cannot send the voucher twice.
             CmdSave.Enabled = False
             Call SaveData() : ClearAll() : Txtvou.Focus()
-        Catch : End Try
+        Catch
+            CmdSave.Enabled = m_MJvDrRight
+        End Try
     End Sub
 
     Private Sub SaveData()
@@ -245,6 +249,7 @@ Partial Public Class BRJVMDRXgrid
 
         Catch ex As Exception
             MsgBox(Err.Description)
+            Throw
         End Try
     End Sub
 
