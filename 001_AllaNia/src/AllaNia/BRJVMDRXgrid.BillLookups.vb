@@ -199,6 +199,9 @@ LL1:
             RtcOUtdt.Columns.Add(New DataColumn("bc", GetType(String)))
             RtcOUtdt.Columns.Add(New DataColumn("acid", GetType(String)))
             RtcOUtdt.Columns.Add(New DataColumn("brid", GetType(String)))
+            RtcOUtdt.Columns.Add(New DataColumn("Avno", GetType(String)))
+            RtcOUtdt.Columns.Add(New DataColumn("Avtyp", GetType(String)))
+            RtcOUtdt.Columns.Add(New DataColumn("Asn", GetType(Double)))
 
         Catch ex As Exception
 
@@ -261,9 +264,9 @@ LL1:
             DgvOut.ColumnHeadersDefaultCellStyle.ForeColor = Color.White
             Dim SELECTCOL As New DataColumn("Select")
             SELECTCOL.DataType = Type.GetType("System.Boolean")
+            SELECTCOL.DefaultValue = False
             RtcOUtdt.Columns.Add(SELECTCOL)
             DgvOut.DataSource = RtcOUtdt
-            SELECTCOL.DefaultValue = False
             With DgvOut.Columns
                 .Item("Billno").Width = 100
                 .Item("Billno").HeaderText = "Bill No."
@@ -318,7 +321,7 @@ LL1:
             SendKeys.Send("{Tab}")
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 End Class
