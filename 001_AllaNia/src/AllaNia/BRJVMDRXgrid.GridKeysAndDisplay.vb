@@ -110,14 +110,12 @@ get00:
                 If Me.GridView2.FocusedColumn.Name = "colPCentre" Then
                     Me.TxtPc.Text = RnullS(Me.GridView2.GetRowCellValue(Me.GridView2.FocusedRowHandle, "PCentre"))
                     m_SrchPROFIT(Me.TxtPc)
-get01:
                     Me.GridView2.SetRowCellValue(Me.GridView2.FocusedRowHandle, Me.GridView2.Columns("PCentre"), Me.TxtPc.Text)
                     Me.GridView2.RefreshRow(Me.GridView2.FocusedRowHandle)
                     ProfitDataFn.Get_Profit(Trim(Me.TxtPc.Text), Profitdata, Me.DbService1)
                     If Profitdata.PrExists = False Then
                         If Trim(Me.TxtPc.Text) <> "" Then
                             Me.GridView2.SetRowCellValue(Me.GridView2.FocusedRowHandle, Me.GridView2.Columns("PCentre"), Me.TxtPc.Text)
-                            GoTo get01
                         End If
                     Else
                         ' The typed profit centre is replaced by the master code, and its name is
@@ -140,21 +138,21 @@ get01:
             End If
 
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
         End Try
     End Sub
     ''' <summary>
     ''' The length test uses the trimmed text, but the cut keeps the first characters of the
-    ''' untrimmed value. The result is written to the focused row, not to e.RowHandle. Limits are
+    ''' untrimmed value. The result is written to the row being displayed. Limits are
     ''' 100 for Remark and 25 for RefNo.
     ''' </summary>
     Private Sub GridView2_CustomColumnDisplayText(sender As Object, e As DevExpress.XtraGrid.Views.Base.CustomColumnDisplayTextEventArgs) Handles GridView2.CustomColumnDisplayText
         Try
             If e.Column.Name = "colRemark" Then
-                If Len(Trim(RnullS(e.Value))) > 100 Then Me.GridView2.SetRowCellValue(Me.GridView2.FocusedRowHandle, Me.GridView2.Columns("Remark"), Mid(RnullS(e.Value), 1, 100))
+                If Len(Trim(RnullS(e.Value))) > 100 Then Me.GridView2.SetRowCellValue(Me.GridView2.GetRowHandle(e.ListSourceRowIndex), Me.GridView2.Columns("Remark"), Mid(RnullS(e.Value), 1, 100))
             End If
             If e.Column.Name = "colRefNo" Then
-                If Len(Trim(RnullS(e.Value))) > 25 Then Me.GridView2.SetRowCellValue(Me.GridView2.FocusedRowHandle, Me.GridView2.Columns("RefNo"), Mid(RnullS(e.Value), 1, 25))
+                If Len(Trim(RnullS(e.Value))) > 25 Then Me.GridView2.SetRowCellValue(Me.GridView2.GetRowHandle(e.ListSourceRowIndex), Me.GridView2.Columns("RefNo"), Mid(RnullS(e.Value), 1, 25))
             End If
 
         Catch ex As Exception
