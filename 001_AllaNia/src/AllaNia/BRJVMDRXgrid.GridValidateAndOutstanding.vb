@@ -10,8 +10,7 @@ Partial Public Class BRJVMDRXgrid
     ''' </summary>
     Private Sub GridView2_ValidatingEditor(sender As Object, e As DevExpress.XtraEditors.Controls.BaseContainerValidateEditorEventArgs) Handles GridView2.ValidatingEditor
         Dim sum As Double = 0
-        ' Any exception is swallowed here, so e.Valid keeps whatever value it had when the
-        ' exception was thrown.
+        ' Any exception rejects the edit by setting e.Valid to False.
         Try
             ' Columns are matched by their Name ("colAcCode"), while cells are read and written by
             ' field name ("AcCode").
@@ -115,10 +114,13 @@ Partial Public Class BRJVMDRXgrid
                     Clb = DbService1.fDGetbalance(m_Constring, Trim(RnullS(GridView2.GetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns("AcCode")))), Format(dtpdt.Value, "yyyy-MM-dd"), Trim(RnullS(GridView2.GetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns("Branch")))), "Galnerel_Kluster", "<DB_PASSWORD>")
                     ' Negative balances show as their magnitude with " Cr"; zero and positive
                     ' balances show " Dr". For example, -1500 shows as 1500 Cr.
+                    AcdataFn.GetAcmas(Trim(RnullS(GridView2.GetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns("AcCode")))), Acdata, DbService1)
                     Lblgridbal.Text = Acdata.Acnm + " " + Trim(TransformN(Math.Abs(Clb), 13, m_IDecpos, True, "")) + IIf(Clb < 0, " Cr", " Dr")
                 End If
             End If
         Catch ex As Exception
+            MsgBox(ex.Message)
+            e.Valid = False
         End Try
 
     End Sub
@@ -237,9 +239,10 @@ Partial Public Class BRJVMDRXgrid
     Private Sub DgvOut_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles DgvOut.MouseDoubleClick
         Try
 
-            ' The double-click toggle reads the Select cell as the string "True", while the single
-            ' click compares it numerically with -1.
-            If RnullS(DgvOut.Rows.Item(DgvOut.CurrentRow.Index).Cells("Select").Value) = "True" Then
+            ' The single click has already toggled the row, so the double-click re-applies that
+            ' state. It reads the Select cell as the string "True", while the single click
+            ' compares it numerically with -1.
+            If RnullS(DgvOut.Rows.Item(DgvOut.CurrentRow.Index).Cells("Select").Value) <> "True" Then
                 DgvOut.Rows.Item(DgvOut.CurrentRow.Index).Cells("Select").Value = False
                 DgvOut.CurrentRow.Cells("adjamt").Value = 0
                 DgvOut.CurrentRow.Cells("disamt").Value = 0
