@@ -121,7 +121,7 @@ ext:
             ColGrid.Focus()
 
         Catch excp As Exception
-
+            MessageBox.Show(Err.Description)
         End Try
     End Sub
 
