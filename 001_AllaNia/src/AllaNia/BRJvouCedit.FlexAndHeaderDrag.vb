@@ -125,8 +125,9 @@ Partial Public Class BRJvouCedit
                     ' The balance is for this row's account at this row's branch as of the voucher
                     ' date.
                     Clb = DbService1.fDGetbalance(m_Constring, Trim(RnullS(KtFlex1.TextMatrix(KtFlex1.Row, 1))), Format(dtpdt.Value, "yyyy-MM-dd"), Trim(RnullS(KtFlex1.TextMatrix(KtFlex1.Row, 3))), "<db-user>", "<db-password>")
-                    ' The name comes from Acdata, which holds the account last looked up in column
+                    ' The name comes from Acdata, loaded here for this row's account in column
                     ' 1. For example, Clb = -1500 shows 1500 with " Cr", and zero shows " Dr".
+                    AcdataFn.GetAcmas(Trim(RnullS(KtFlex1.TextMatrix(KtFlex1.Row, 1))), Acdata, DbService1)
                     Me.Lblgridbal.Text = (Acdata.Acnm & " " & Trim(TransformN(Math.Abs(Clb), 13, m_IDecpos, True, ""))) + IIf(Clb < 0, " Cr", " Dr")
                 End If
             End If
