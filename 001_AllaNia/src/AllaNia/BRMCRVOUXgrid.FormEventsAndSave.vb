@@ -92,6 +92,7 @@ Partial Public Class BRMCRVOUXgrid
                 LblCashbal.Text = Trim(TransformN(Math.Abs(Clb), 13, m_IDecpos, True, "")) & IIf(Clb < 0, " Cr", " Dr")
             End If
         Catch
+            If e IsNot Nothing Then e.Cancel = True
         End Try
     End Sub
     Private Sub TxtBc_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles TxtBc.KeyDown
@@ -112,6 +113,7 @@ Partial Public Class BRMCRVOUXgrid
             LblBc.Text = Brdata.Brnm
             TxtBc.Tag = Brdata.Brid
         Catch
+            If e IsNot Nothing Then e.Cancel = True
         End Try
     End Sub
     Private Sub CmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdSave.Click
@@ -161,6 +163,7 @@ Partial Public Class BRMCRVOUXgrid
             ClearAll()
             Txtvou.Focus()
         Catch
+            CmdSave.Enabled = m_BRVOUMCRRight
         End Try
     End Sub
     Private Sub SaveData()
@@ -250,6 +253,7 @@ Partial Public Class BRMCRVOUXgrid
         Catch
             ' Only this method reports the error text; the callers' Catch blocks stay silent.
             MsgBox(Err.Description)
+            Throw
         End Try
     End Sub
 
