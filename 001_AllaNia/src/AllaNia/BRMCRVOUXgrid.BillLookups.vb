@@ -19,14 +19,16 @@ Partial Public Class BRMCRVOUXgrid
                 If rnull(r.Cells("adjamt").Value) + rnull(r.Cells("disamt").Value) = 0 Then Continue For
                 Try
                     ' Each row has its own Try, so one bad row (for example a Billdt that CDate
-                    ' cannot read) shows a message and the remaining rows are still saved.
-                    Call RctDataFn.AddMHashcol("M1", Val(Txtvou.Text), ComputerName(), slno, RnullS(r.Cells("billno").Value), CDate(r.Cells("billdt").Value), rnull(r.Cells("adjamt").Value), rnull(r.Cells("disamt").Value), 0, 0, Code, RnullS(r.Cells("bc").Value), rnull(r.Cells("acid").Value), rnull(r.Cells("brid").Value), DbService1)
+                    ' cannot read as "dd/MM/yyyy") shows a message and the remaining rows are still saved.
+                    Call RctDataFn.AddMHashcol("M1", Val(Txtvou.Text), ComputerName(), slno, RnullS(r.Cells("billno").Value), Date.ParseExact(Trim(RnullS(r.Cells("billdt").Value)), "dd/MM/yyyy", Globalization.CultureInfo.CurrentCulture), rnull(r.Cells("adjamt").Value), rnull(r.Cells("disamt").Value), 0, 0, Code, RnullS(r.Cells("bc").Value), rnull(r.Cells("acid").Value), rnull(r.Cells("brid").Value), DbService1)
                 Catch
                     MessageBox.Show(Err.Description)
                 End Try
             Next
             ColGrid.Tag = "" ' To unlock Coloumn sno 
         Catch
+            ColGrid.Tag = "" ' To unlock Coloumn sno 
+            MessageBox.Show(Err.Description)
         End Try
     End Sub
     ''' <summary>
@@ -137,6 +139,7 @@ cont:
                 Call Calc_Coltotal()
                 ColGrid.Focus()
             Catch
+                MessageBox.Show(Err.Description)
             End Try
         Catch ex As Exception
         End Try
@@ -152,6 +155,9 @@ cont:
             RtcOUtdt.Columns.Add(New DataColumn("bc", GetType(String)))
             RtcOUtdt.Columns.Add(New DataColumn("acid", GetType(String)))
             RtcOUtdt.Columns.Add(New DataColumn("brid", GetType(String)))
+            RtcOUtdt.Columns.Add(New DataColumn("Avno", GetType(String)))
+            RtcOUtdt.Columns.Add(New DataColumn("Avtyp", GetType(String)))
+            RtcOUtdt.Columns.Add(New DataColumn("Asn", GetType(Double)))
         Catch
         End Try
     End Sub
