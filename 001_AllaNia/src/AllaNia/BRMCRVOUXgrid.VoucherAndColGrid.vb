@@ -124,6 +124,7 @@ Partial Public Class BRMCRVOUXgrid
             groupSummaryItem1.SummaryType = DevExpress.Data.SummaryItemType.Sum
             groupSummaryItem1.ShowInGroupColumnFooter = GridView2.Columns("CrAmount")
             groupSummaryItem1.DisplayFormat = "{0:n" & m_IDecpos.ToString & "}"
+            GridView2.GroupSummary.Clear()
             GridView2.GroupSummary.Add(groupSummaryItem1)
 
             GridView2.Columns.ColumnByFieldName("CrAmount").SummaryItem.SummaryType = DevExpress.Data.SummaryItemType.Sum
@@ -252,6 +253,8 @@ Partial Public Class BRMCRVOUXgrid
 
 
         Catch
+            MessageBox.Show(Err.Description)
+            e.Cancel = True
         End Try
     End Sub
     Private Sub dtpdt_Validating(ByVal sender As Object, ByVal e As CancelEventArgs) Handles dtpdt.Validating
