@@ -334,6 +334,7 @@ Partial Public Class BRMCRVOUXgrid
     End Sub
 
     Private Sub DgvAdv_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles DgvAdv.MouseClick
+        If DgvAdv.HitTest(e.X, e.Y).Type <> DataGridViewHitTestType.Cell OrElse DgvAdv.CurrentRow Is Nothing Then Exit Sub
 
         If DgvAdv.Rows(DgvAdv.CurrentRow.Index).Cells("Sel").Value = True Then
             DgvAdv.Rows(DgvAdv.CurrentRow.Index).Cells("Sel").Value = False
@@ -350,7 +351,7 @@ Partial Public Class BRMCRVOUXgrid
     Private Sub ColGrid_CellMouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles ColGrid.CellMouseClick
         ' A click in column 11 clears Adjamt when Sel is already true, otherwise fills it with the
         ' full BillAmt. Sel itself is not changed here.
-        If e.ColumnIndex = 11 Then
+        If e.ColumnIndex = 11 AndAlso e.RowIndex >= 0 Then
             If ColGrid.Rows(e.RowIndex).Cells("Sel").Value = True Then
                 ColGrid.Rows(e.RowIndex).Cells("Adjamt").Value = 0
             Else
@@ -396,6 +397,7 @@ Partial Public Class BRMCRVOUXgrid
         If View IsNot Nothing Then
             Dim editor As DevExpress.XtraEditors.BaseEdit = View.ActiveEditor
             If editor IsNot Nothing Then
+                RemoveHandler CType(editor, Control).KeyDown, AddressOf Editor_KeyDown
                 AddHandler CType(editor, Control).KeyDown, New KeyEventHandler(AddressOf Editor_KeyDown)
             End If
         End If
