@@ -4,8 +4,8 @@ Partial Public Class BRMCRVOUXgrid
 
     Private Sub GridView2_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles GridView2.KeyDown
         Dim Prevrow As Integer
-        ' Any exception ends the handler silently, so a failed lookup can leave the row partly
-        ' filled.
+        ' Any exception ends the handler with a message, so a failed lookup can leave the row
+        ' partly filled.
         Try
             ' .KeyCode = 37 => Left Arrow Key of the keyboard.
             If e.KeyCode = Keys.Left Then
@@ -115,7 +115,6 @@ L5:
                     If Profitdata.PrExists = False Then
                         If Trim(TxtPc.Text) <> "" Then
                             GridView2.SetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns("PCentre"), TxtPc.Text)
-                            GoTo L5
                         End If
                     Else
                         GridView2.SetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns("PCentre"), Profitdata.Prcod)
@@ -125,6 +124,7 @@ L5:
 
             End If
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
     Private Sub GridView2_CustomColumnDisplayText(ByVal sender As System.Object, ByVal e As DevExpress.XtraGrid.Views.Base.CustomColumnDisplayTextEventArgs) Handles GridView2.CustomColumnDisplayText
@@ -133,13 +133,13 @@ L5:
                 ' Length is checked on the trimmed value but the cut is taken from the untrimmed
                 ' one, so 3 leading spaces plus 100 characters stays uncut.
                 If Len(Trim(RnullS(e.Value))) > 100 Then
-                    GridView2.SetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns("Remark"), Mid(RnullS(e.Value), 1, 100))
+                    GridView2.SetRowCellValue(GridView2.GetRowHandle(e.ListSourceRowIndex), GridView2.Columns("Remark"), Mid(RnullS(e.Value), 1, 100))
                 End If
             End If
             If e.Column.Name = "colRefNo" Then
                 ' RefNo is limited to 25 characters by the same rule as Remark.
                 If Len(Trim(RnullS(e.Value))) > 25 Then
-                    GridView2.SetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns("RefNo"), Mid(RnullS(e.Value), 1, 25))
+                    GridView2.SetRowCellValue(GridView2.GetRowHandle(e.ListSourceRowIndex), GridView2.Columns("RefNo"), Mid(RnullS(e.Value), 1, 25))
                 End If
             End If
         Catch ex As Exception
