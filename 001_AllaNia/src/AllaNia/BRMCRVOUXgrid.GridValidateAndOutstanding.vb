@@ -10,7 +10,7 @@ Partial Public Class BRMCRVOUXgrid
     ''' </summary>
     Private Sub GridView2_ValidatingEditor(ByVal sender As Object, ByVal e As DevExpress.XtraEditors.Controls.BaseContainerValidateEditorEventArgs) Handles GridView2.ValidatingEditor
         Dim rowhandle As Double = 0
-        ' Any exception in the lookups is swallowed, and the edit then stays valid.
+        ' Any exception in the lookups is swallowed, and the edit is then marked invalid.
         Try
             Do
                 If GridView2.FocusedColumn.Name = "colAcCode" Then
@@ -24,9 +24,10 @@ Partial Public Class BRMCRVOUXgrid
                     Catch ex As Exception
                     End Try
                     ' The row account may not be the same as the header account in TxtCode.
+                    LblError.Text = ""
                     If Trim(RnullS(e.Value)) = Trim(TxtCode.Text) Then
+                        e.ErrorText = "Duplicate Code"
                         Me.LblError.Text = "Duplicate Code"
-                        LblError.Text = ""
                         e.Valid = False
                         Exit Sub
                     End If
@@ -125,6 +126,7 @@ Partial Public Class BRMCRVOUXgrid
                     ' shows " Dr".
                     If Me.ChkBalanc.Checked = True Then
                         Clb = DbService1.fDGetbalance(m_Constring, Trim(RnullS(GridView2.GetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns("AcCode")))), Format(dtpdt.Value, "yyyy-MM-dd"), Trim(RnullS(GridView2.GetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns("Branch")))), "YOUR_SERVICE_USER", "YOUR_SERVICE_PASSWORD")
+                        AcdataFn.GetAcmas(Trim(RnullS(GridView2.GetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns("AcCode")))), Acdata, DbService1)
                         Lblgridbal.Text = (Acdata.Acnm & " " & Trim(TransformN(Math.Abs(Clb), 13, m_IDecpos, True, ""))) + IIf(Clb < 0, " Cr", " Dr")
                     End If
                     Exit Sub
@@ -133,7 +135,7 @@ Partial Public Class BRMCRVOUXgrid
             Loop
 
         Catch Ex As Exception
-
+            e.Valid = False
         End Try
     End Sub
     Private Sub BtnHeaderMin_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnHeaderMin.Click
