@@ -113,6 +113,9 @@ Partial Public Class BRMDRVOUXgrid
                 LblCashbal.Text = Trim(TransformN(Math.Abs(Clb), 13, m_IDecpos, True, "")) + IIf(Clb < 0, " Cr", " Dr")
             End If
         Catch
+            LblCabank.Text = ""
+            TxtCode.Tag = Nothing
+            If e IsNot Nothing Then e.Cancel = True
         End Try
     End Sub
 
@@ -198,6 +201,7 @@ Partial Public Class BRMDRVOUXgrid
             ClearAll()
             Txtvou.Focus()
         Catch
+            CmdSave.Enabled = m_MJvDrRight
         End Try
     End Sub
     Private Sub SaveData()
@@ -308,6 +312,7 @@ Partial Public Class BRMDRVOUXgrid
             RctDataFn.AddBRVOUMDR(RctData, RctData.Det, DbService1)
         Catch
             MsgBox(Err.Description)
+            Throw
         End Try
     End Sub
 
