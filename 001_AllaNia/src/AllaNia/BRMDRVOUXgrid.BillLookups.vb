@@ -18,7 +18,7 @@ Partial Public Class BRMDRVOUXgrid
                     ' If one row fails, its message is shown and the loop goes on with the next
                     ' row.
                     Try
-                        RctDataFn.AddMHashcol("M1", Val(Txtvou.Text), ComputerName(), slno, RnullS(mRow.Cells("billno").Value), CDate(mRow.Cells("billdt").Value), rnull(mRow.Cells("adjamt").Value), rnull(mRow.Cells("disamt").Value), 0, 0, Code, RnullS(mRow.Cells("bc").Value), rnull(mRow.Cells("acid").Value), rnull(mRow.Cells("brid").Value), DbService1)
+                        RctDataFn.AddMHashcol("M1", Val(Txtvou.Text), ComputerName(), slno, RnullS(mRow.Cells("billno").Value), Date.ParseExact(Trim(RnullS(mRow.Cells("billdt").Value)), "dd/MM/yyyy", System.Globalization.CultureInfo.CurrentCulture), rnull(mRow.Cells("adjamt").Value), rnull(mRow.Cells("disamt").Value), 0, 0, Code, RnullS(mRow.Cells("bc").Value), rnull(mRow.Cells("acid").Value), rnull(mRow.Cells("brid").Value), DbService1)
 
                     Catch
                         MessageBox.Show(Err.Description)
@@ -27,6 +27,8 @@ Partial Public Class BRMDRVOUXgrid
             Next
             ColGrid.Tag = ""
         Catch
+            MessageBox.Show(Err.Description)
+            ColGrid.Tag = ""
         End Try
 
     End Sub
@@ -178,6 +180,7 @@ NextBill:
                 Calc_Coltotal()
                 ColGrid.Focus()
             Catch
+                MessageBox.Show(Err.Description)
             End Try
         Catch ex As Exception
         End Try
@@ -334,6 +337,7 @@ NextOutBill:
             SendKeys.Send("{Tab}")
             SendKeys.Send("{Tab}")
         Catch
+            MessageBox.Show(Err.Description)
         End Try
     End Sub
     ''' <summary>
