@@ -234,6 +234,8 @@ Partial Public Class BRMDRVOUXgrid
             End If
             scatter()
         Catch
+            MessageBox.Show(Err.Description)
+            e.Cancel = True
         End Try
 
     End Sub
