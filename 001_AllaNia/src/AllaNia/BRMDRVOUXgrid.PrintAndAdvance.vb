@@ -96,6 +96,7 @@ Partial Public Class BRMDRVOUXgrid
         Dim Ds As DataSet, Value As String, TotBAmt As Double
         ' The bill grid stays disabled while the advance panel is open; the exit and save buttons
         ' enable it again.
+        If ColGrid.CurrentRow Is Nothing Then Exit Sub
         FraCol.Enabled = False
         TotBAmt = 0
         Lbladvbill.Tag = Trim(RnullS(ColGrid.Rows(ColGrid.CurrentRow.Index).Cells("billno").Value))
@@ -257,6 +258,7 @@ Partial Public Class BRMDRVOUXgrid
     ''' Any click in the grid toggles the current row, not only clicks on the Sel cell.
     ''' </summary>
     Private Sub DgvAdv_MouseClick(ByVal sender As Object, ByVal e As MouseEventArgs) Handles DgvAdv.MouseClick
+        If DgvAdv.CurrentRow Is Nothing Then Exit Sub
         If DgvAdv.Rows(DgvAdv.CurrentRow.Index).Cells("Sel").Value = True Then
             DgvAdv.Rows(DgvAdv.CurrentRow.Index).Cells("Sel").Value = False
         Else
@@ -269,7 +271,7 @@ Partial Public Class BRMDRVOUXgrid
         ' Column 11 is taken to be Sel. The branch treats Sel as its state before this click:
         ' unchecking clears Adjamt, and checking sets Adjamt to the full BillAmt, not the
         ' remaining balance.
-        If e.ColumnIndex = 11 Then
+        If e.ColumnIndex = 11 AndAlso e.RowIndex >= 0 Then
             If ColGrid.Rows(e.RowIndex).Cells("Sel").Value = True Then
                 ColGrid.Rows(e.RowIndex).Cells("Adjamt").Value = 0
             Else
