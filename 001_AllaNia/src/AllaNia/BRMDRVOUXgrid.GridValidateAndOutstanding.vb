@@ -4,8 +4,8 @@ Partial Public Class BRMDRVOUXgrid
 
     ''' <summary>
     ''' Validates the code typed into the focused grid cell. Setting e.Valid to False keeps the
-    ''' editor open on the cell. Any exception is swallowed, so a failed lookup leaves the typed
-    ''' value accepted as entered.
+    ''' editor open on the cell. Any exception rejects the cell, so a failed lookup does not
+    ''' accept the typed value.
     ''' </summary>
     Private Sub GridView2_ValidatingEditor(ByVal sender As System.Object, ByVal e As DevExpress.XtraEditors.Controls.BaseContainerValidateEditorEventArgs) Handles GridView2.ValidatingEditor
         Dim balance As Double = 0
@@ -22,8 +22,9 @@ Partial Public Class BRMDRVOUXgrid
                 End Try
                 ' A row account may not be the same code as the voucher's header account.
                 If Trim(RnullS(e.Value)) = Trim(TxtCode.Text) Then
-                    Me.LblError.Text = "Duplicate Code"
-                    Me.LblError.Text = "" : e.Valid = False : Exit Sub
+                    Me.LblError.Text = ""
+                    e.ErrorText = "Duplicate Code"
+                    Me.LblError.Text = "Duplicate Code" : e.Valid = False : Exit Sub
                 End If
                 ' TxtPc holds the code for the search routines, which write the chosen code back
                 ' into it. An empty TxtPc afterwards means nothing was picked.
@@ -105,6 +106,7 @@ Partial Public Class BRMDRVOUXgrid
                 Exit Sub
             End If
         Catch ex As Exception
+            e.Valid = False : e.ErrorText = ex.Message
         End Try
     End Sub
 
