@@ -158,7 +158,9 @@ Partial Public Class BRPDCINXgrid
                 LblCashbal.Text = Trim(TransformN(Abs(Clb), 13, m_IDecpos, True, "")) + IIf(Clb < 0, " Cr", " Dr")
             End If
 
-        Catch
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
+            If e IsNot Nothing Then e.Cancel = True
         End Try
     End Sub
 
@@ -255,7 +257,9 @@ Partial Public Class BRPDCINXgrid
             ClearAll()
             Txtvou.Focus()
 
-        Catch
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
+            CmdSave.Enabled = m_MRvRight
         End Try
     End Sub
 
