@@ -114,7 +114,7 @@ Partial Public Class BRPDCINXgrid
     Private Sub Fill_BillBack(ByVal slno As Integer, ByVal Code As String, ByVal Acid As Double, ByVal brid As Double)
         Try
             ' Tag is "Y" while allocations are written. If an error reaches the outer Catch, it
-            ' stays "Y".
+            ' is cleared there and the error is shown.
             ColGrid.Tag = "Y"
             ' All saved allocations for this voucher line are deleted first, then only non-zero
             ' rows are written back. A row that fails shows its message, and the rows after it are
@@ -138,6 +138,8 @@ Partial Public Class BRPDCINXgrid
             Next
             ColGrid.Tag = ""
         Catch
+            ColGrid.Tag = ""
+            MessageBox.Show(Err.Description)
         End Try
 
     End Sub
@@ -297,8 +299,10 @@ BillNext:
                 Calc_Coltotal()
                 ColGrid.Focus()
             Catch
+                MessageBox.Show(Err.Description)
             End Try
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
