@@ -81,8 +81,8 @@ Partial Public Class BRPDCINXgrid
             ' field before the settings below refer to it.
             DgvOut.DataSource = RtcOUtdt
             dgCol.DefaultValue = False
-            ' These names must match RtcOUtdt columns. A missing one throws, and the empty Catch
-            ' then exits before the panel is shown.
+            ' These names must match RtcOUtdt columns. A missing one throws, and the Catch
+            ' then reports the error and exits before the panel is shown.
             With DgvOut.Columns
                 .Item("Billno").Width = 100
                 .Item("Billno").HeaderText = "Bill No."
@@ -133,6 +133,7 @@ Partial Public Class BRPDCINXgrid
             SendKeys.Send("{Tab}")
             SendKeys.Send("{Tab}")
         Catch
+            MessageBox.Show(Err.Description)
         End Try
     End Sub
     ''' <summary>
