@@ -49,6 +49,7 @@ Partial Public Class BRPDCINXgrid
 
         ' The bill grid stays locked while the receipt panel is open. The exit and save buttons
         ' unlock it.
+        If ColGrid.CurrentRow Is Nothing Then Exit Sub
         FraCol.Enabled = False
         Dim TotCredMst As Double = 0
 
@@ -202,6 +203,7 @@ Partial Public Class BRPDCINXgrid
     ''' </summary>
     Private Sub DgvAdv_MouseClick(sender As Object, e As MouseEventArgs) Handles DgvAdv.MouseClick
         If DgvAdv.CurrentRow Is Nothing Then Exit Sub
+        If DgvAdv.HitTest(e.X, e.Y).RowIndex < 0 Then Exit Sub
         If DgvAdv.Rows(DgvAdv.CurrentRow.Index).Cells("Sel").Value = True Then
             DgvAdv.Rows(DgvAdv.CurrentRow.Index).Cells("Sel").Value = False
         Else
@@ -275,6 +277,7 @@ Partial Public Class BRPDCINXgrid
         If gridView IsNot Nothing Then
             Dim edit = gridView.ActiveEditor
             If edit IsNot Nothing Then
+                RemoveHandler edit.KeyDown, AddressOf Editor_KeyDown
                 AddHandler edit.KeyDown, AddressOf Editor_KeyDown
 
 
