@@ -141,13 +141,13 @@ Partial Public Class BRPDCINXgrid
                 ' Length is tested on the trimmed text, but the cut keeps the first 100 characters
                 ' of the untrimmed value. A 120-character remark keeps characters 1 to 100.
                 If Len(Trim(RnullS(e.Value))) > 100 Then
-                    GridView2.SetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns("Remark"), Mid(RnullS(e.Value), 1, 100))
+                    GridView2.SetRowCellValue(GridView2.GetRowHandle(e.ListSourceRowIndex), GridView2.Columns("Remark"), Mid(RnullS(e.Value), 1, 100))
                 End If
             End If
             If e.Column.Name = "colRefNo" Then
                 ' The reference is held to 25 characters by the same rule as Remark.
                 If Len(Trim(RnullS(e.Value))) > 25 Then
-                    GridView2.SetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns("RefNo"), Mid(RnullS(e.Value), 1, 25))
+                    GridView2.SetRowCellValue(GridView2.GetRowHandle(e.ListSourceRowIndex), GridView2.Columns("RefNo"), Mid(RnullS(e.Value), 1, 25))
                 End If
             End If
         Catch ex As Exception
