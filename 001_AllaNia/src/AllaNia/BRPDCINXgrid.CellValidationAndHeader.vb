@@ -26,8 +26,9 @@ Partial Public Class BRPDCINXgrid
                     LblError.Text = ""
                     e.Valid = False
                 ElseIf Trim(RnullS(e.Value)) = Trim(TxtCode.Text) Then
-                    LblError.Text = "Duplicate Code"
                     LblError.Text = ""
+                    e.ErrorText = "Duplicate Code"
+                    LblError.Text = "Duplicate Code"
                     e.Valid = False
                 Else
                     ' TxtPc is a scratch box for the lookup. After the search, its text is the
@@ -67,9 +68,9 @@ Partial Public Class BRPDCINXgrid
                     End If
                 End If
             ElseIf GridView2.FocusedColumn.Name = "colCrAmount" Then
-                ' Credit and debit exclude each other. This test reads the value already stored in
-                ' the cell, not e.Value.
-                If Not rnull(GridView2.GetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns("CrAmount"))) = 0.0 Then
+                ' Credit and debit exclude each other. This test reads the value being entered,
+                ' e.Value.
+                If Not rnull(e.Value) = 0.0 Then
                     GridView2.SetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns("DrAmount"), 0)
                 End If
                 ' Bills are linked only when the outstanding option is on and the line's unit type
@@ -102,9 +103,10 @@ Partial Public Class BRPDCINXgrid
                     Calc_Total()
                 End If
             ElseIf GridView2.FocusedColumn.Name = "colDrAmount" Then
-                If Not rnull(GridView2.GetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns("DrAmount"))) = 0.0 Then
+                If Not rnull(e.Value) = 0.0 Then
                     GridView2.SetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns("CrAmount"), 0)
                 End If
+                GridView2.SetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns("DrAmount"), rnull(e.Value))
                 Calc_Total()
 
             ElseIf GridView2.FocusedColumn.Name = "colPCentre" Then
@@ -159,12 +161,14 @@ Partial Public Class BRPDCINXgrid
                     ' 1500 followed by " Cr".
                     If ChkBalanc.Checked Then
                         Clb = DbService1.fDGetbalance(m_Constring, Trim(RnullS(GridView2.GetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns("AcCode")))), Format(dtpdt.Value, "yyyy-MM-dd"), Trim(RnullS(GridView2.GetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns("Branch")))), "YOUR_SERVICE_USER", "YOUR_SERVICE_PASSWORD")
+                        AcdataFn.GetAcmas(Trim(RnullS(GridView2.GetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns("AcCode")))), Acdata, DbService1)
                         Lblgridbal.Text = Acdata.Acnm + " " + Trim(TransformN(Math.Abs(Clb), 13, m_IDecpos, True, "")) + IIf(Clb < 0, " Cr", " Dr")
                     End If
                 End If
             End If
         Catch ex As Exception
-
+            e.Valid = False
+            e.ErrorText = ex.Message
         End Try
     End Sub
 
