@@ -63,7 +63,7 @@ Partial Public Class BRPDCINXgrid
 
             Else
 
-                SpDt.Rows.Add(SpDt.Rows.Count - 1, ckAcCode, ckdesc,
+                SpDt.Rows.Add(SpDt.Rows.Count + 1, ckAcCode, ckdesc,
                                 RnullS(rw.Cells("bc").Value),
                                    Trim(RnullS(rw.Cells("Billno").Value)),
                                       IIf(rnull(rw.Cells("adjamt").Value) < 0, Math.Abs(rnull(rw.Cells("adjamt").Value)), 0),
