@@ -135,6 +135,7 @@ l1:
                 Call Calc_Coltotal()
                 ColGrid.Focus()
             Catch
+                MessageBox.Show(Err.Description)
             End Try
         Catch ex As Exception
         End Try
@@ -387,6 +388,7 @@ l1:
             RctDataFn.GetMPDCINVou(Val(Txtvou.Text), RctData, SpDt, DbService1)
             If RctData.VouExists = False Then
                 Editing = False
+                CmdSave.Enabled = m_MRvRight
             Else
                 If Len(Trim(m_BranchCode)) <> 0 Then
                     If Trim(RctData.Brcod) <> Trim(m_BranchCode) Then
@@ -405,6 +407,8 @@ l1:
             End If
             Call scatter()
         Catch
+            MessageBox.Show(Err.Description)
+            e.Cancel = True
         End Try
     End Sub
     Private Sub dtpdt_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
