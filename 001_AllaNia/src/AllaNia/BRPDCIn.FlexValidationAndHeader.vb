@@ -129,7 +129,6 @@ Partial Public Class BRPDCIn
             ' A row may not use the same account code as the header code in TxtCode.
             If Trim(RnullS(KtFlex1.TextMatrix(KtFlex1.Row, 1))) = Trim(TxtCode.Text) Then
                 LblError.Text = "Duplicate Code"
-                LblError.Text = ""
                 KtFlex1.Valid = False
                 Exit Sub
             End If
