@@ -252,6 +252,7 @@ Partial Public Class BRPDCIn
             ClearAll()
             Txtvou.Focus()
         Catch
+            CmdSave.Enabled = m_MRvRight
         End Try
 
     End Sub
@@ -349,9 +350,9 @@ Partial Public Class BRPDCIn
             RctDataFn.AddMPDCINVou(RctData, RctData.Det, DbService1)
 
         Catch
-            ' Errors are shown here and are not passed back. The caller then carries on and clears
-            ' the form.
+            ' Errors are shown here and passed back, so the caller does not clear the form.
             MsgBox(Err.Description)
+            Throw
         End Try
     End Sub
 
