@@ -69,7 +69,8 @@ Partial Public Class BRPDCOUTXgrid
             ' for a branch that is found.
             TxtBc_Validating(Me, Nothing)
             ClearColgrid()
-        Catch
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -181,7 +182,9 @@ Partial Public Class BRPDCOUTXgrid
             SaveData()
             ClearAll()
             Txtvou.Focus()
-        Catch
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
+            CmdSave.Enabled = m_MPvRight
         End Try
     End Sub
 
