@@ -11,6 +11,7 @@ Partial Public Class BRPDCOUTXgrid
             Dim TdtSW As New IO.StringWriter
             Dim refdt As New DataTable
             Dim prefdtSW As New IO.StringWriter
+            Dim fr As Integer = 0
             SpDt = New DataTable()
             SpDt.Clear()
             SpDt.Columns.Add(New DataColumn("le_sn", GetType(String)))
@@ -37,6 +38,7 @@ Partial Public Class BRPDCOUTXgrid
             ' serial numbers can have gaps.
             For i = 0 To GridView2.DataRowCount - 1
                 If Len(Trim(RnullS(GridView2.GetRowCellValue(i, "AcCode")))) <> 0 Then
+                    If SpDt.Rows.Count = 0 Then fr = i
                     ' An empty ClDate falls back to the voucher date. The header cheque number and
                     ' date are copied onto every line.
                     SpDt.Rows.Add(i + 1, UCase(RnullS(GridView2.GetRowCellValue(i, "AcCode"))), RnullS(GridView2.GetRowCellValue(i, "Description")), UCase(RnullS(GridView2.GetRowCellValue(i, "Branch"))), RnullS(GridView2.GetRowCellValue(i, "RefNo")), rnull(GridView2.GetRowCellValue(i, "DrAmount")), rnull(GridView2.GetRowCellValue(i, "CrAmount")), RnullS(GridView2.GetRowCellValue(i, "Remark")), IIf(IsDBNull(GridView2.GetRowCellValue(i, "ClDate")), Format(dtpdt.Value, "yyyy-MM-dd"), Format(Rnulld(GridView2.GetRowCellValue(i, "ClDate")), "yyyy-MM-dd")), RnullS(GridView2.GetRowCellValue(i, "Flg")), RnullS(GridView2.GetRowCellValue(i, "PCentre")), RnullS(GridView2.GetRowCellValue(i, "Name")), RnullS(GridView2.GetRowCellValue(i, "Untyp")), RnullS(GridView2.GetRowCellValue(i, "Rc")), rnull(GridView2.GetRowCellValue(i, "Acid")), rnull(GridView2.GetRowCellValue(i, "Prid")), rnull(GridView2.GetRowCellValue(i, "Brid")), Trim(TxtChn.Text), Format(DtpChdt.Value, "yyyy-MM-dd"))
@@ -79,10 +81,11 @@ Partial Public Class BRPDCOUTXgrid
             RctData.Brid = Val(TxtBc.Tag)
             RctData.Nar = Trim(TxtNar.Text)
             RctData.Ledt = Format(dtpdt.Value, "yyyy-MM-dd")
-            ' The reference and opposite account are always taken from the first grid row.
-            RctData.Lern = Trim(RnullS(GridView2.GetRowCellValue(0, "RefNo")))
-            RctData.Leopc = Trim(RnullS(GridView2.GetRowCellValue(0, "AcCode")))
-            RctData.Opcid = CDbl(RnullS(GridView2.GetRowCellValue(0, "Acid")))
+            ' The reference and opposite account are taken from the first grid row that has an
+            ' account code.
+            RctData.Lern = Trim(RnullS(GridView2.GetRowCellValue(fr, "RefNo")))
+            RctData.Leopc = Trim(RnullS(GridView2.GetRowCellValue(fr, "AcCode")))
+            RctData.Opcid = rnull(GridView2.GetRowCellValue(fr, "Acid"))
             RctData.Lechdt = Format(DtpChdt.Value, "yyyy-MM-dd")
             RctData.Lechn = Trim(TxtChn.Text)
             RctData.Vouno = Val(Txtvou.Text)
