@@ -83,13 +83,13 @@ Lnext:
             DgvOut.ColumnHeadersDefaultCellStyle.ForeColor = Color.White
             Dim ColGrid1 As New DataColumn("Select")
             ColGrid1.DataType = System.Type.GetType("System.Boolean")
+            ' DefaultValue is set before the column is added, so rows already in the table also
+            ' start with a Select value of False.
+            ColGrid1.DefaultValue = False
             RtcOUtdt.Columns.Add(ColGrid1)
             ' The grid is rebound after the column change so that a Select grid column exists for
             ' the width setting below.
             DgvOut.DataSource = RtcOUtdt
-            ' DefaultValue applies only to rows added after this point. Rows already in the table
-            ' keep whatever Select value they had when the column was added.
-            ColGrid1.DefaultValue = False
             With DgvOut.Columns
                 .Item("Billno").Width = 100
                 .Item("Billno").HeaderText = "Bill No."
@@ -152,7 +152,7 @@ Lnext:
             SendKeys.Send("{Tab}")
             SendKeys.Send("{Tab}")
         Catch
-
+            MessageBox.Show(Err.Description)
         End Try
 
     End Sub
@@ -345,6 +345,7 @@ Lnext:
 
             ' Debit and credit totals appear both in group footers and in the column footer, using
             ' the same decimal places as the cells.
+            GridView2.GroupSummary.Clear()
             Dim groupSum1 As New DevExpress.XtraGrid.GridGroupSummaryItem
             groupSum1.FieldName = "DrAmount"
             groupSum1.SummaryType = DevExpress.Data.SummaryItemType.Sum
