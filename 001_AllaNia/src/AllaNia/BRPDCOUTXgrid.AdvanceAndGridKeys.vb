@@ -57,7 +57,7 @@ Partial Public Class BRPDCOUTXgrid
                 LblBillbal.Text = TransformN((Val(LblBillamt.Text) - Val(LblBilladjust.Text)), 12, m_IDecpos, True, "")
             Next Row
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -96,7 +96,7 @@ Partial Public Class BRPDCOUTXgrid
     Private Sub ColGrid_CellMouseClick(sender As Object, e As DataGridViewCellMouseEventArgs) Handles ColGrid.CellMouseClick
         ' Column 11 is found by position, so reordering ColGrid's columns changes which click
         ' triggers this.
-        If e.ColumnIndex = 11 Then
+        If e.ColumnIndex = 11 AndAlso e.RowIndex >= 0 Then
             ' A row whose stored Sel is True gets 0, otherwise it gets its full bill amount.
             ' Column totals are then recalculated.
             If ColGrid.Rows(e.RowIndex).Cells("Sel").Value = True Then
@@ -306,7 +306,7 @@ Prfi:               GridView2.SetRowCellValue(GridView2.FocusedRowHandle, GridVi
                     If Not Profitdata.PrExists Then
                         If Trim(TxtPc.Text) <> "" Then
                             GridView2.SetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns("PCentre"), TxtPc.Text)
-                            GoTo Prfi
+                            Exit Sub
                         End If
                     Else
                         ' A profit centre that exists replaces the typed text with its stored code
