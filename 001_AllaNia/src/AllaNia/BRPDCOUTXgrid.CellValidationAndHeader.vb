@@ -55,10 +55,11 @@ ValidateValue:
                 Catch ex As Exception
 
                 End Try
+                LblError.Text = ""
                 ' A row account equal to the header code is rejected.
                 If Trim(RnullS(e.Value)) = Trim(TxtCode.Text) Then
+                    e.ErrorText = "Duplicate Code"
                     LblError.Text = "Duplicate Code"
-                    LblError.Text = ""
 
                     e.Valid = False
                     Exit Sub
@@ -97,7 +98,7 @@ ValidateValue:
 
             ElseIf GridView2.FocusedColumn.Name = "colDrAmount" Then
                 ' This keeps a row one-sided, so a non-zero debit clears the credit.
-                If rnull(GridView2.GetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns("DrAmount"))) <> 0 Then
+                If rnull(e.Value) <> 0 Then
                     GridView2.SetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns("CrAmount"), 0)
                 End If
                 ' Bills are offered only when BPayment is set and the row's account type is SC.
@@ -124,13 +125,15 @@ ValidateValue:
                     End If
                 End If
 
+                GridView2.SetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns("DrAmount"), rnull(e.Value))
                 Calc_Total()
 
             ElseIf GridView2.FocusedColumn.Name = "colCrAmount" Then
                 ' This keeps a row one-sided, so a non-zero credit clears the debit.
-                If rnull(GridView2.GetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns("CrAmount"))) <> 0 Then
+                If rnull(e.Value) <> 0 Then
                     GridView2.SetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns("DrAmount"), 0)
                 End If
+                GridView2.SetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns("CrAmount"), rnull(e.Value))
                 Calc_Total()
             ElseIf GridView2.FocusedColumn.Name = "colPCentre" Then
                 TxtPc.Text = Trim(RnullS(e.Value))
@@ -181,6 +184,7 @@ ValidateValue:
                     Clb = DbService1.fDGetbalance(m_Constring, Trim(RnullS(GridView2.GetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns("AcCode")))), Format(dtpdt.Value, "yyyy-MM-dd"), Trim(RnullS(GridView2.GetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns("Branch")))), "<SERVICE_USER>", "<SERVICE_PASSWORD>")
                     ' The magnitude is shown with a side taken from the sign. For example, Clb =
                     ' -1500 shows 1500 with " Cr", and 1500 shows " Dr".
+                    AcdataFn.GetAcmas(Trim(RnullS(GridView2.GetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns("AcCode")))), Acdata, DbService1)
                     Lblgridbal.Text = Acdata.Acnm + " " & Trim(TransformN(Math.Abs(Clb), 13, m_IDecpos, True, "")) + IIf(Clb < 0, " Cr", " Dr")
                 End If
 
@@ -188,7 +192,8 @@ ValidateValue:
 
 
         Catch ex As Exception
-
+            e.Valid = False
+            e.ErrorText = ex.Message
         End Try
     End Sub
 
