@@ -15,7 +15,7 @@ Partial Public Class BRPDCinZENNOMEX
                 ' skipped like an empty one.
                 If Module1.rnull(rw.Cells("adjamt").Value) + Module1.rnull(rw.Cells("disamt").Value) <> 0 Then
                     Try
-                        RctDataFn.AddMHashcolZENNOMEX("65", Val(Txtvou.Text), ComputerName, slno, Module1.RnullS(rw.Cells("billno").Value), CDate(rw.Cells("billdt").Value), Module1.rnull(rw.Cells("adjamt").Value), Module1.rnull(rw.Cells("disamt").Value),
+                        RctDataFn.AddMHashcolZENNOMEX("65", Val(Txtvou.Text), ComputerName, slno, Module1.RnullS(rw.Cells("billno").Value), DateTime.ParseExact(Module1.RnullS(rw.Cells("billdt").Value), "dd/MM/yyyy", System.Globalization.CultureInfo.CurrentCulture), Module1.rnull(rw.Cells("adjamt").Value), Module1.rnull(rw.Cells("disamt").Value),
                                               0, 0, Code, Module1.RnullS(rw.Cells("bc").Value), Module1.rnull(rw.Cells("acid").Value), Module1.rnull(rw.Cells("brid").Value),
                                               Module1.RnullS(rw.Cells("avtyp").Value), Module1.rnull(rw.Cells("avno").Value), Module1.rnull(rw.Cells("asn").Value), DbService1)
                     Catch ex As Exception
@@ -29,6 +29,7 @@ Partial Public Class BRPDCinZENNOMEX
             ' "Y".
             ColGrid.Tag = ""
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -187,6 +188,7 @@ abp:
                 ColGrid.Focus()
 
             Catch ex As Exception
+                MessageBox.Show(ex.Message)
             End Try
 
 
@@ -279,8 +281,8 @@ abc:
 
             Col = New DataColumn("Select")
             Col.DataType = Type.GetType("System.Boolean")
-            RtcOUtdt.Columns.Add(Col)
             Col.DefaultValue = False
+            RtcOUtdt.Columns.Add(Col)
 
             With DgvOut.Columns
                 .Item("Billno").Width = 100
@@ -341,6 +343,7 @@ abc:
             SendKeys.Send("{Tab}")
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 End Class
