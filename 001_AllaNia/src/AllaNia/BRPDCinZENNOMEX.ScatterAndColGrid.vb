@@ -346,6 +346,8 @@ Partial Public Class BRPDCinZENNOMEX
 
             scatter()
         Catch
+            MessageBox.Show(Err.Description)
+            e.Cancel = True
         End Try
     End Sub
 
