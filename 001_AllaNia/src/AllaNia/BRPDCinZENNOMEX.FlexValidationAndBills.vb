@@ -91,6 +91,7 @@ Partial Public Class BRPDCinZENNOMEX
                     ' fetched only while ChkBalanc is ticked. The sign decides the suffix: -2500
                     ' shows as 2500 Cr and 2500 shows as 2500 Dr.
                     Clb = DbService1.fDGetbalance(m_Constring, Trim(RnullS(KtFlex1.TextMatrix(KtFlex1.Row, 1))), Format(Me.dtpdt.Value, "yyyy-MM-dd"), Trim(RnullS(KtFlex1.TextMatrix(KtFlex1.Row, 3))), "Kts_Kluster", "<db-password>")
+                    AcdataFn.GetAcmas(Trim(RnullS(KtFlex1.TextMatrix(KtFlex1.Row, 1))), Acdata, DbService1)
                     Me.Lblgridbal.Text = Acdata.Acnm + " " + Trim(TransformN(Math.Abs(Clb), 13, m_IDecpos, True, "")) + IIf(Clb < 0, " Cr", " Dr")
                 End If
             End If
@@ -106,7 +107,6 @@ Partial Public Class BRPDCinZENNOMEX
             ' A row may not use the same account as the header code.
             If Trim(RnullS(KtFlex1.TextMatrix(KtFlex1.Row, 1))) = Trim(TxtCode.Text) Then
                 LblError.Text = "Duplicate Code"
-                LblError.Text = ""
                 KtFlex1.Valid = False
                 Exit Sub
             End If
