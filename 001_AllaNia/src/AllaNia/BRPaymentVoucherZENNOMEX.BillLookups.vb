@@ -32,6 +32,8 @@ Partial Public Class BRPaymentvoucherZENNOMEX
             ColGrid.Tag = ""
 
         Catch
+            MessageBox.Show(Err.Description)
+            ColGrid.Tag = ""
         End Try
     End Sub
     Private Sub ClearColgrid()
@@ -186,6 +188,7 @@ NextBill:
                 Calc_Coltotal()
                 ColGrid.Focus()
             Catch
+                MessageBox.Show(Err.Description)
             End Try
 
         Catch ex As Exception
@@ -272,8 +275,8 @@ NextOutBill:
 
             Dim Sel As New DataColumn("Select")
             Sel.DataType = System.Type.GetType("System.Boolean")
-            RtcOUtdt.Columns.Add(Sel)
             Sel.DefaultValue = False
+            RtcOUtdt.Columns.Add(Sel)
 
             With DgvOut.Columns
                 .Item("Billno").Width = 100
