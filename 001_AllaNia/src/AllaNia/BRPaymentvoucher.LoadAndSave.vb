@@ -178,16 +178,17 @@ Partial Public Class BRPaymentvoucher
                     End If
                 End If
             Next
-            ' Disabled before saving so a second click cannot submit twice; it is not re-enabled
-            ' here.
+            ' Disabled before saving so a second click cannot submit twice; it is re-enabled
+            ' here only when the save fails.
             CmdSave.Enabled = False
             Call SaveData()
-            ' SaveData reports its own errors and does not rethrow, so ClearAll runs whether or
-            ' not the save went through.
+            ' SaveData reports its own errors and rethrows them, so ClearAll runs only when the
+            ' save went through.
             Call ClearAll()
 
             Txtvou.Focus()
         Catch
+            CmdSave.Enabled = m_MPvRight
         End Try
     End Sub
 
@@ -290,6 +291,7 @@ Partial Public Class BRPaymentvoucher
 
         Catch ex As Exception
             MsgBox(Err.Description)
+            Throw
         End Try
     End Sub
 
