@@ -135,8 +135,10 @@ Nextbillno:
                 ColGrid.Focus()
 
             Catch
+                MessageBox.Show(Err.Description)
             End Try
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -410,6 +412,8 @@ Nextbillno:
             scatter()
 
         Catch
+            MessageBox.Show(Err.Description)
+            e.Cancel = True
         End Try
 
     End Sub
