@@ -346,6 +346,7 @@ Partial Public Class BRPaymentvoucher
 
     Private Sub DgvAdv_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles DgvAdv.MouseClick
         ' Any click in the grid flips Sel on the current row, then the totals are redone.
+        If DgvAdv.CurrentRow Is Nothing Then Exit Sub
         If DgvAdv.Rows(DgvAdv.CurrentRow.Index).Cells("Sel").Value = True Then
             DgvAdv.Rows(DgvAdv.CurrentRow.Index).Cells("Sel").Value = False
         Else
@@ -355,7 +356,7 @@ Partial Public Class BRPaymentvoucher
     End Sub
 
     Private Sub ColGrid_CellMouseClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles ColGrid.CellMouseClick
-        If e.ColumnIndex = 8 Then
+        If e.ColumnIndex = 8 AndAlso e.RowIndex >= 0 Then
             If ColGrid.Rows(e.RowIndex).Cells("Sel").Value = True Then
                 ColGrid.Rows(e.RowIndex).Cells("Adjamt").Value = 0
             Else
