@@ -224,12 +224,13 @@ Partial Public Class BRPaymentvoucherZENNOMEX
             Next
             ' Disabling Save first blocks a second click while the service call is running.
             CmdSave.Enabled = False
-            ' SaveData catches its own errors, so ClearAll runs whether or not the save succeeded.
+            ' SaveData reports its errors and passes them on, so ClearAll runs only after a successful save.
             SaveData()
             ClearAll()
 
             Txtvou.Focus()
         Catch
+            CmdSave.Enabled = m_MRvRight
         End Try
     End Sub
 
@@ -331,6 +332,7 @@ Partial Public Class BRPaymentvoucherZENNOMEX
 
         Catch ex As Exception
             MsgBox(Err.Description)
+            Throw
         End Try
     End Sub
 
