@@ -174,7 +174,7 @@ Partial Public Class BRPaymentvoucherZENNOMEX
         KtFlex1.ValidChar = Valid_string
         ' Sn, name and profit-centre name are skipped during entry because they are filled in by
         ' code.
-        KtFlex1.SkipCol = "00,02,10"
+        KtFlex1.SkipCol = "00,02,11"
         KtFlex1.Refresh()
         '  1.sn, 2.cod, 3.nm, 4.bc, 5. rn, 6 dr 7 cr 8 rem
         KtFlex1.ColFormat(1, Flexsg.sgFormat.General, 15, 0)
@@ -321,6 +321,8 @@ Partial Public Class BRPaymentvoucherZENNOMEX
             scatter()
 
         Catch
+            MessageBox.Show(Err.Description)
+            e.Cancel = True
         End Try
     End Sub
 
