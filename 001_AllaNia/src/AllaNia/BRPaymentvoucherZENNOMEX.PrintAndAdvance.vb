@@ -231,6 +231,7 @@ Partial Public Class BRPaymentvoucherZENNOMEX
     '#################################################################################################################################################################################################
     Private Sub DgvAdv_MouseClick(ByVal sender As Object, ByVal e As MouseEventArgs) Handles DgvAdv.MouseClick
         ' Any click toggles the current row, then all totals are rebuilt.
+        If DgvAdv.CurrentRow Is Nothing Then Exit Sub
         If (DgvAdv.Rows(DgvAdv.CurrentRow.Index).Cells("Sel").Value = True) Then
             DgvAdv.Rows(DgvAdv.CurrentRow.Index).Cells("Sel").Value = False
         Else
