@@ -34,7 +34,7 @@ Partial Public Class BRPaymentvoucherZENNOMEX
             ProfitDataFn.Get_Profit(Trim(RnullS(KtFlex1.TextMatrix(KtFlex1.Row, KtFlex1.Col))), Profitdata, DbService1)
             If Profitdata.PrExists = False Then
                 If Len(Trim(RnullS(KtFlex1.TextMatrix(KtFlex1.Row, KtFlex1.Col)))) <> 0 Then
-                    LblError.Text = Trim(RnullS(KtFlex1.TextMatrix(KtFlex1.Row, 1)))
+                    LblError.Text = Trim(RnullS(KtFlex1.TextMatrix(KtFlex1.Row, KtFlex1.Col)))
                     m_SrchPROFIT(LblError)
                     ' The searched code goes into both the editor text and the cell. The queued
                     ' Enter resubmits it so it is validated again, and Valid = False rejects the
@@ -77,9 +77,10 @@ Partial Public Class BRPaymentvoucherZENNOMEX
                     ' The balance is taken for the row's account and branch as of the voucher
                     ' date.
                     Clb = DbService1.fDGetbalance(m_Constring, Trim(RnullS(KtFlex1.TextMatrix(KtFlex1.Row, 1))), Format(dtpdt.Value, "yyyy-MM-dd"), Trim(RnullS(KtFlex1.TextMatrix(KtFlex1.Row, 3))), "YOUR_SERVICE_USER", "YOUR_SERVICE_PASSWORD")
-                    ' Acdata holds whichever account was loaded last, so the name shown is not
-                    ' re-read here. A negative balance shows as its absolute value with " Cr", and
+                    ' The row's account is read again so the name shown belongs to this row. A
+                    ' negative balance shows as its absolute value with " Cr", and
                     ' zero or more shows " Dr". For example, -1500 shows as 1500 Cr.
+                    AcdataFn.GetAcmas(Trim(RnullS(KtFlex1.TextMatrix(KtFlex1.Row, 1))), Acdata, DbService1)
                     Lblgridbal.Text = Acdata.Acnm & " " & Trim(TransformN(Math.Abs(Clb), 13, m_IDecpos, True)) & IIf(Clb < 0, " Cr", " Dr")
                 End If
             End If
@@ -89,6 +90,7 @@ Partial Public Class BRPaymentvoucherZENNOMEX
                 TxtNar.Focus()
             ElseIf Trim(RnullS(KtFlex1.TextMatrix(KtFlex1.Row, 1))) = Trim(TxtCode.Text) Then
                 LblError.Text = "Duplicate Code"
+                MessageBox.Show(LblError.Text)
                 LblError.Text = ""
                 KtFlex1.Valid = False
             Else
@@ -308,8 +310,9 @@ Partial Public Class BRPaymentvoucherZENNOMEX
 
     Private Sub DgvOut_MouseClick(sender As Object, e As MouseEventArgs) Handles DgvOut.MouseClick
         Try
-            ' A click toggles the selection itself and then re-totals. Exceptions are ignored,
-            ' including the one raised when there is no current row.
+            ' A click on the Select column toggles the selection itself and then re-totals.
+            ' Exceptions are ignored, including the one raised when there is no current row.
+            If DgvOut.HitTest(e.X, e.Y).ColumnIndex <> DgvOut.Columns("Select").Index Then Exit Sub
             If RnullS(DgvOut.Rows(DgvOut.CurrentRow.Index).Cells("Select").Value) = "True" Then
                 DgvOut.Rows(DgvOut.CurrentRow.Index).Cells("Select").Value = False
                 DgvOut.CurrentRow.Cells("adjamt").Value = 0
@@ -326,6 +329,7 @@ Partial Public Class BRPaymentvoucherZENNOMEX
 
     Private Sub DgvOut_MouseDoubleClick(sender As Object, e As MouseEventArgs) Handles DgvOut.MouseDoubleClick
         Try
+            If DgvOut.HitTest(e.X, e.Y).ColumnIndex = DgvOut.Columns("Select").Index Then Exit Sub
             If RnullS(DgvOut.Rows(DgvOut.CurrentRow.Index).Cells("Select").Value) = "True" Then
                 DgvOut.Rows(DgvOut.CurrentRow.Index).Cells("Select").Value = False
                 DgvOut.CurrentRow.Cells("adjamt").Value = 0
