@@ -123,6 +123,7 @@ Partial Public Class BRPayvouAdvXgrid
                 LblCashbal.Text = Trim(TransformN(Math.Abs(Clb), 13, m_IDecpos, True, "")) + IIf(Clb < 0, " Cr", " Dr")
             End If
         Catch
+            If e IsNot Nothing Then e.Cancel = True
         End Try
     End Sub
     Private Sub TxtBc_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TxtBc.KeyDown
@@ -182,7 +183,9 @@ Partial Public Class BRPayvouAdvXgrid
             SaveData()
             ClearAll()
             Txtvou.Focus()
-        Catch
+        Catch ex As Exception
+            MsgBox(ex.Message)
+            CmdSave.Enabled = m_MPvRightZENNOMEX
         End Try
     End Sub
 End Class
