@@ -128,7 +128,7 @@ Partial Public Class BRPayvouAdvXgrid
         Try
             Dim mrow As DataGridViewRow
             ' The tag is "Y" while bills are being written. An exception outside the inner Try
-            ' skips the reset below, so the tag stays "Y".
+            ' is shown as a message and the tag is reset in the outer Catch.
             ColGrid.Tag = "Y"
             ' Saved bill entries for this voucher and serial number are deleted first, so saving
             ' again replaces them rather than adding duplicates.
@@ -156,6 +156,8 @@ Partial Public Class BRPayvouAdvXgrid
 
 
         Catch
+            ColGrid.Tag = ""
+            MessageBox.Show(Err.Description)
         End Try
 
     End Sub
@@ -341,8 +343,10 @@ NextBill:
                 Calc_Coltotal()
                 ColGrid.Focus()
             Catch
+                MessageBox.Show(Err.Description)
             End Try
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
