@@ -101,6 +101,8 @@ Partial Public Class BRPayvouAdvXgrid
             End If
             scatter()
         Catch
+            MsgBox(Err.Description)
+            e.Cancel = True
         End Try
     End Sub
     Private Sub dtpdt_Validating(sender As Object, e As CancelEventArgs) Handles dtpdt.Validating
