@@ -118,6 +118,7 @@ Partial Public Class BRPayvouAdvXgrid
     ''' recalculated.
     ''' </summary>
     Private Sub DgvAdv_MouseClick(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles DgvAdv.MouseClick
+        If DgvAdv.CurrentRow Is Nothing Then Exit Sub
         If DgvAdv.Rows(DgvAdv.CurrentRow.Index).Cells("Sel").Value = True Then
             DgvAdv.Rows(DgvAdv.CurrentRow.Index).Cells("Sel").Value = False
         Else
@@ -129,7 +130,7 @@ Partial Public Class BRPayvouAdvXgrid
 
     Private Sub ColGrid_CellMouseClick(sender As Object, e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles ColGrid.CellMouseClick
         ' Column 11 is taken to be the tick column.
-        If e.ColumnIndex = 11 Then
+        If e.ColumnIndex = 11 AndAlso e.RowIndex >= 0 Then
             ' The test reads Sel as it stood before this click. A row that was ticked is cleared
             ' to 0, and an unticked row takes its full bill amount.
             If ColGrid.Rows(e.RowIndex).Cells("Sel").Value = True Then
@@ -188,6 +189,7 @@ Partial Public Class BRPayvouAdvXgrid
             Exit Sub
         End If
 
+        RemoveHandler edit.KeyDown, AddressOf Editor_KeyDown
         AddHandler edit.KeyDown, AddressOf Editor_KeyDown
     End Sub
 
@@ -332,7 +334,6 @@ nextp:
                     If Not Profitdata.PrExists Then
                         If Trim(TxtPc.Text) <> "" Then
                             GridView2.SetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns("PCentre"), TxtPc.Text)
-                            GoTo nextp
                         End If
                     Else
                         GridView2.SetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns("PCentre"), (Profitdata.Prcod))
