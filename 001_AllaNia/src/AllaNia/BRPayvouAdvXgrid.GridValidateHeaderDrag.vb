@@ -10,8 +10,8 @@ Partial Public Class BRPayvouAdvXgrid
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Caps Remark at 100 characters and RefNo at 25 by writing the cut value back into the focused
-    ''' row. Any error here is swallowed so that drawing the grid never fails.
+    ''' Caps Remark at 100 characters and RefNo at 25 by writing the cut value back into the row
+    ''' being drawn. Any error here is swallowed so that drawing the grid never fails.
     ''' </summary>
     Private Sub GridView2_CustomColumnDisplayText(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.CustomColumnDisplayTextEventArgs) Handles GridView2.CustomColumnDisplayText
         Try
@@ -19,13 +19,13 @@ Partial Public Class BRPayvouAdvXgrid
                 ' The length test uses the trimmed text, but the cut keeps the first 100
                 ' characters of the untrimmed text.
                 If Len(Trim(RnullS(e.Value))) > 100 Then
-                    GridView2.SetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns.Item("Remark"), Mid(RnullS(e.Value), 1, 100))
+                    GridView2.SetRowCellValue(GridView2.GetRowHandle(e.ListSourceRowIndex), GridView2.Columns.Item("Remark"), Mid(RnullS(e.Value), 1, 100))
                 End If
             End If
 
             If e.Column.Name = "colRefNo" Then
                 If Len(Trim(RnullS(e.Value))) > 25 Then
-                    GridView2.SetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns.Item("RefNo"), Mid(RnullS(e.Value), 1, 25))
+                    GridView2.SetRowCellValue(GridView2.GetRowHandle(e.ListSourceRowIndex), GridView2.Columns.Item("RefNo"), Mid(RnullS(e.Value), 1, 25))
                 End If
             End If
 
@@ -48,7 +48,7 @@ Partial Public Class BRPayvouAdvXgrid
 
     ''' <summary>
     ''' Checks each edited cell according to its column. Every branch exits on its own, so at most
-    ''' one column's checks run per edit. Any exception is swallowed and the edit stays valid.
+    ''' one column's checks run per edit. Any exception rejects the edit and shows its message.
     ''' </summary>
     Private Sub GridView2_ValidatingEditor(ByVal sender As Object, ByVal e As DevExpress.XtraEditors.Controls.BaseContainerValidateEditorEventArgs) Handles GridView2.ValidatingEditor
         Dim totval As Double = 0
@@ -73,8 +73,9 @@ AcCodeCheck:
 
                 ' A row may not use the same code as the header account.
                 If Trim(RnullS(e.Value)) = Trim(TxtCode.Text) Then
-                    LblError.Text = "Duplicate Code"
                     LblError.Text = ""
+                    e.ErrorText = "Duplicate Code"
+                    LblError.Text = "Duplicate Code"
                     e.Valid = False
                     Exit Sub
                 End If
@@ -115,6 +116,7 @@ AcCodeCheck:
 
             If GridView2.FocusedColumn.Name = "colDrAmount" Then
                 ' A row carries either a debit or a credit. A non-zero debit clears the credit.
+                GridView2.SetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns.Item("DrAmount"), rnull(e.Value))
                 If rnull(GridView2.GetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns.Item("DrAmount"))) <> 0 Then
                     GridView2.SetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns.Item("CrAmount"), 0)
                 End If
@@ -143,6 +145,7 @@ AcCodeCheck:
             End If
             If GridView2.FocusedColumn.Name = "colCrAmount" Then
                 ' The same rule applies the other way: a non-zero credit clears the debit.
+                GridView2.SetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns.Item("CrAmount"), rnull(e.Value))
                 If rnull(GridView2.GetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns.Item("CrAmount"))) <> 0 Then
                     GridView2.SetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns.Item("DrAmount"), 0)
                 End If
@@ -205,13 +208,15 @@ BranchCheck:
                     Clb = DbService1.fDGetbalance(m_Constring, Trim(RnullS(GridView2.GetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns.Item("AcCode")))), Format(dtpdt.Value, "yyyy-MM-dd"), Trim(RnullS(GridView2.GetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns.Item("Branch")))), "<service-user>", "<service-password>")
                     ' A negative balance is shown as a positive amount with " Cr". For example,
                     ' -1500 shows as 1500 Cr and 1500 shows as 1500 Dr.
+                    AcdataFn.GetAcmas(Trim(RnullS(GridView2.GetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns.Item("AcCode")))), Acdata, DbService1)
                     Lblgridbal.Text = Acdata.Acnm & " " & Trim(TransformN(Math.Abs(Clb), 13, m_IDecpos, True, "")) & IIf(Clb < 0, " Cr", " Dr")
                 End If
                 Exit Sub
             End If
 
         Catch ex As Exception
-
+            e.Valid = False
+            e.ErrorText = ex.Message
         End Try
     End Sub
 
