@@ -129,7 +129,9 @@ Partial Public Class BRPayvouXgrid
                 ' with " Dr". For example, -1500 shows as 1500 Cr.
                 LblCashbal.Text = Trim(TransformN(Math.Abs(Clb), 13, m_IDecpos, True, "")) + IIf(Clb < 0, " Cr", " Dr")
             End If
-        Catch
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
+            If e IsNot Nothing Then e.Cancel = True
         End Try
     End Sub
     Private Sub TxtBc_KeyDown(sender As Object, e As KeyEventArgs) Handles TxtBc.KeyDown
@@ -201,12 +203,14 @@ Partial Public Class BRPayvouXgrid
                 End If
             Next
             ' Save is disabled before SaveData runs, so a second click cannot save the same
-            ' voucher twice. It is not re-enabled here.
+            ' voucher twice. It is re-enabled here only when the save fails.
             CmdSave.Enabled = False
             SaveData()
             ClearAll()
             Txtvou.Focus()
-        Catch
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
+            CmdSave.Enabled = m_MPvRight
         End Try
     End Sub
 End Class
