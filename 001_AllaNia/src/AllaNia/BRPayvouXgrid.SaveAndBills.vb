@@ -32,10 +32,12 @@ Partial Public Class BRPayvouXgrid
             SpDt.Columns.Add(New DataColumn("le_brid", GetType(System.String)))
             SpDt.Columns.Add(New DataColumn("le_chn", GetType(System.String)))
             SpDt.Columns.Add(New DataColumn("le_chdt", GetType(System.String)))
+            Dim R0 As Integer = -1
             For S = 0 To GridView2.DataRowCount - 1
                 ' A non-zero length counts as True, so rows with a blank account code are left
                 ' out. Serial numbers still follow grid position, so skipping row 2 gives 1, 3.
                 If Len(Trim(RnullS(GridView2.GetRowCellValue(S, "AcCode")))) Then
+                    If R0 < 0 Then R0 = S
                     SpDt.Rows.Add(S + 1, _
                      UCase(RnullS(GridView2.GetRowCellValue(S, "AcCode"))), _
                      RnullS(GridView2.GetRowCellValue(S, "Description")), _
@@ -88,11 +90,12 @@ Partial Public Class BRPayvouXgrid
             RctData.Brid = Val(TxtBc.Tag)
             RctData.Nar = Trim(TxtNar.Text)
             RctData.Ledt = Format(dtpdt.Value, "yyyy-MM-dd")
-            ' Reference, opposite account and its id come from grid row 0 even when that row was
-            ' skipped above.
-            RctData.Lern = Trim(RnullS(GridView2.GetRowCellValue(0, "RefNo")))
-            RctData.Leopc = Trim(RnullS(GridView2.GetRowCellValue(0, "AcCode")))
-            RctData.Opcid = RnullS(GridView2.GetRowCellValue(0, "Acid"))
+            ' Reference, opposite account and its id come from the first grid row that was kept
+            ' above.
+            If R0 < 0 Then R0 = 0
+            RctData.Lern = Trim(RnullS(GridView2.GetRowCellValue(R0, "RefNo")))
+            RctData.Leopc = Trim(RnullS(GridView2.GetRowCellValue(R0, "AcCode")))
+            RctData.Opcid = RnullS(GridView2.GetRowCellValue(R0, "Acid"))
             RctData.Lechdt = Format(DtpChdt.Value, "yyyy-MM-dd")
             RctData.Lechn = Trim(TxtChn.Text)
             RctData.Vouno = Val(Txtvou.Text)
@@ -134,6 +137,8 @@ Partial Public Class BRPayvouXgrid
             Next
             ColGrid.Tag = ""
         Catch
+            MessageBox.Show(Err.Description)
+            ColGrid.Tag = ""
         End Try
     End Sub
     Private Sub ClearColgrid()
@@ -275,6 +280,7 @@ wend3:
                 Calc_Coltotal()
                 ColGrid.Focus()
             Catch
+                MessageBox.Show(Err.Description)
             End Try
         Catch ex As Exception
         End Try
