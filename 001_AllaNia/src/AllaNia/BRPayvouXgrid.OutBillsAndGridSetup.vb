@@ -4,8 +4,8 @@ Partial Public Class BRPayvouXgrid
 
     ''' <summary>
     ''' Lists bills for the party: the ones this voucher line has already adjusted, plus every bill
-    ''' still outstanding. It then hands input to the outstanding-bill grid. Any error is swallowed
-    ''' silently.
+    ''' still outstanding. It then hands input to the outstanding-bill grid. Any error is shown in a
+    ''' message box.
     ''' </summary>
     Private Sub Get_OutBills(ByVal Slno As Integer, ByVal Code As String, ByVal Bc As String, ByVal Acid As Double, ByVal brid As Double)
         Dim currentrcamount As Double
@@ -123,6 +123,7 @@ skip:
             SendKeys.Send("{Tab}")
             SendKeys.Send("{Tab}")
         Catch
+            MessageBox.Show(Err.Description)
         End Try
     End Sub
     Sub scatter()
