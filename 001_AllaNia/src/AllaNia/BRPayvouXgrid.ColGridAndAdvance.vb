@@ -47,6 +47,8 @@ Partial Public Class BRPayvouXgrid
             End If
             scatter()
         Catch
+            MsgBox(Err.Description)
+            e.Cancel = True
         End Try
     End Sub
     Private Sub dtpdt_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles dtpdt.Validating
