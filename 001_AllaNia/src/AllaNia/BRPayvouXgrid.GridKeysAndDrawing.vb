@@ -34,7 +34,7 @@ Partial Public Class BRPayvouXgrid
     Private Sub ColGrid_CellMouseClick(sender As Object, e As DataGridViewCellMouseEventArgs) Handles ColGrid.CellMouseClick
         ' The branches treat Sel as its state before this click. A ticked row is being unticked,
         ' so its adjusted amount is cleared to 0. An unticked row takes the full bill amount.
-        If e.ColumnIndex = 11 Then
+        If e.ColumnIndex = 11 AndAlso e.RowIndex >= 0 Then
             If ColGrid.Rows(e.RowIndex).Cells("Sel").Value = True Then
                 ColGrid.Rows(e.RowIndex).Cells("Adjamt").Value = 0
             Else
@@ -259,13 +259,13 @@ Partial Public Class BRPayvouXgrid
             ' 120-character remark keeps characters 1 to 100.
             If (e.Column.Name = "colRemark") Then
                 If (Len(Trim(RnullS(e.Value))) > 100) Then
-                    GridView2.SetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns("Remark"), Mid(RnullS(e.Value), 1, 100))
+                    GridView2.SetRowCellValue(GridView2.GetRowHandle(e.ListSourceRowIndex), GridView2.Columns("Remark"), Mid(RnullS(e.Value), 1, 100))
                 End If
             End If
 
             If (e.Column.Name = "colRefNo") Then
                 If (Len(Trim(RnullS(e.Value))) > 25) Then
-                    GridView2.SetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns("RefNo"), Mid(RnullS(e.Value), 1, 25))
+                    GridView2.SetRowCellValue(GridView2.GetRowHandle(e.ListSourceRowIndex), GridView2.Columns("RefNo"), Mid(RnullS(e.Value), 1, 25))
                 End If
             End If
         Catch ex As Exception
