@@ -12,7 +12,7 @@ Partial Public Class BRPayvouXgrid
     ''' Validates the edited cell according to the focused column. An account, profit centre or
     ''' branch code that is not found opens a search. If the search returns nothing, the cell is
     ''' cleared and e.Valid is set to False, which keeps the editor open. Any exception ends the
-    ''' handler without changing e.Valid.
+    ''' handler with e.Valid set to False.
     ''' </summary>
     Private Sub GridView2_ValidatingEditor(sender As Object, e As DevExpress.XtraEditors.Controls.BaseContainerValidateEditorEventArgs) Handles GridView2.ValidatingEditor
         Dim lAmount As Double = 0
@@ -46,6 +46,7 @@ Partial Public Class BRPayvouXgrid
                         GridView2.SetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns("AcCode"), TxtPc.Text)
                         GridView2.RefreshData()
                         e.Value = TxtPc.Text
+                        AcdataFn.GetAcmas(Trim(TxtPc.Text), Acdata, DbService1)
 
                     Else
                         e.Value = ""
@@ -111,6 +112,7 @@ Partial Public Class BRPayvouXgrid
                         GridView2.SetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns("PCentre"), TxtPc.Text)
                         GridView2.RefreshData()
                         e.Value = TxtPc.Text
+                        ProfitDataFn.Get_Profit(Trim(TxtPc.Text), Profitdata, DbService1)
                     Else
                         e.Value = ""
                         GridView2.SetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns("PCentre"), TxtPc.Text)
@@ -141,6 +143,7 @@ Partial Public Class BRPayvouXgrid
                         GridView2.SetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns("Branch"), TxtPc.Text)
                         GridView2.RefreshData()
                         e.Value = TxtPc.Text
+                        BrdataFn.GetBrmas(Trim(TxtPc.Text), Brdata, DbService1)
                     Else
                         e.Value = ""
                         GridView2.SetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns("Branch"), TxtPc.Text)
@@ -160,13 +163,14 @@ Partial Public Class BRPayvouXgrid
                 If ChkBalanc.Checked Then
 
                     Clb = DbService1.fDGetbalance(m_Constring, Trim(RnullS(GridView2.GetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns("AcCode")))), Format(dtpdt.Value, "yyyy-MM-dd"), Trim(RnullS(GridView2.GetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns("Branch")))), "<service-user>", "<service-password>")
+                    AcdataFn.GetAcmas(Trim(RnullS(GridView2.GetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns("AcCode")))), Acdata, DbService1)
                     Lblgridbal.Text = Acdata.Acnm + " " + Trim(TransformN(Math.Abs(Clb), 13, m_IDecpos, True, "")) + IIf(Clb < 0, " Cr", " Dr")
                 End If
 
             End If
 
         Catch ex As Exception
-
+            e.Valid = False
         End Try
 
     End Sub
