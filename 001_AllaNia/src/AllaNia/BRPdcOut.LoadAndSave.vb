@@ -5,6 +5,7 @@ Partial Public Class BRPdcOut
     Inherits System.Windows.Forms.Form
 
     Dim Editing As Boolean
+    Dim SaveOk As Boolean
     'Declare data classes to connect 
     Private Acdata As ClassAcmas
     Private Brdata As ClassBrmas
@@ -191,6 +192,7 @@ Partial Public Class BRPdcOut
             ' while the save runs.
             CmdSave.Enabled = False
             Call SaveData()
+            If SaveOk = False Then CmdSave.Enabled = m_MPvRight : Exit Sub
             ClearAll()
             Txtvou.Focus()
         Catch
@@ -199,6 +201,7 @@ Partial Public Class BRPdcOut
     End Sub
 
     Private Sub SaveData()
+        SaveOk = False
         Try
             Dim Strm As New StringWriter
             Dim Intv As Long
@@ -286,6 +289,7 @@ Partial Public Class BRPdcOut
             RctData.Det = Sw.ToString
 
             Call RctDataFn.AddMPDCOUTVou(RctData, RctData.Det, DbService1)
+            SaveOk = True
 
         Catch
             MsgBox(Err.Description)
