@@ -98,6 +98,7 @@ Partial Public Class BRPdcOut
                     Clb = DbService1.fDGetbalance(m_Constring, Trim(RnullS(KtFlex1.get_TextMatrix(KtFlex1.Row, 1))), Format(dtpdt.Value, "yyyy-MM-dd"), Trim(RnullS(KtFlex1.get_TextMatrix(KtFlex1.Row, 3))), "Kts_Kluster", "YOUR_DB_PASSWORD")
                     ' A negative balance is shown as credit. With two decimals, -1500 shows as
                     ' "1500.00 Cr".
+                    AcdataFn.GetAcmas(Trim(RnullS(KtFlex1.get_TextMatrix(KtFlex1.Row, 1))), Acdata, DbService1)
                     Lblgridbal.Text = Acdata.Acnm + " " + Trim(TransformN(Math.Abs(Clb), 13, m_IDecpos, True, "")) + IIf(Clb < 0, " Cr", " Dr")
                 End If
             End If
@@ -109,7 +110,6 @@ Partial Public Class BRPdcOut
                 ' A row may not post to the voucher's own account in TxtCode.
                 If Trim(RnullS(KtFlex1.get_TextMatrix(KtFlex1.Row, 1))) = Trim(TxtCode.Text) Then
                     LblError.Text = "Duplicate Code"
-                    LblError.Text = ""
                     KtFlex1.Valid = False
                     Exit Sub
                 End If
