@@ -148,7 +148,7 @@ Partial Public Class BRPdcOutZENNOMEX
                 LblCashbal.Text = Trim(TransformN(Abs(Clb), 13, m_IDecpos, True, "")) + IIf(Clb < 0, " Cr", " Dr")
             End If
         Catch
-
+            If e IsNot Nothing Then e.Cancel = True
         End Try
     End Sub
     Private Sub TxtBc_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TxtBc.KeyDown
@@ -239,6 +239,7 @@ Partial Public Class BRPdcOutZENNOMEX
             ClearAll()
             Txtvou.Focus()
         Catch
+            CmdSave.Enabled = m_MRvRight
         End Try
 
     End Sub
@@ -347,6 +348,7 @@ Partial Public Class BRPdcOutZENNOMEX
             RctDataFn.AddPDCOUTVouZENNOMEX(RctData, RctData.Det, DbService1)
         Catch ex As Exception
             MsgBox(Err.Description)
+            Throw
 
 
         End Try
