@@ -176,6 +176,7 @@ line1:
                 Calc_Coltotal()
                 ColGrid.Focus()
             Catch ex As Exception
+                MessageBox.Show(ex.Message)
             End Try
         Catch ex As Exception
         End Try
@@ -307,6 +308,7 @@ line1:
             SendKeys.Send("{Tab}")
             SendKeys.Send("{Tab}")
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
