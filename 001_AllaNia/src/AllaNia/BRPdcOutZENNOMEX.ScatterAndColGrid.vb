@@ -274,6 +274,8 @@ Partial Public Class BRPdcOutZENNOMEX
             ' left as it is and only the grid is rebuilt from SpDt.
             scatter()
         Catch
+            MessageBox.Show(Err.Description)
+            e.Cancel = True
         End Try
     End Sub
 
