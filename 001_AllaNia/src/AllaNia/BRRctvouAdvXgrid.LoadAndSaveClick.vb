@@ -122,6 +122,7 @@ Partial Public Class BRRctvouAdvXgrid
             ' The balance is fetched only when ChkBalanc is ticked. It is computed as of the
             ' picked date for the branch in TxtBc.
             If ChkBalanc.Checked = True Then
+                LblCashbal.Text = ""
                 Clb = DbService1.fDGetbalance(m_Constring, Trim(TxtCode.Text), Format(dtpdt.Value, "yyyy-MM-dd"), Me.TxtBc.Text, "YOUR_DB_USER", "YOUR_DB_PASSWORD")
                 ' The label shows the magnitude with a side. -250 shows as 250 Cr, and zero or
                 ' positive shows as Dr. Digits follow TransformN with m_IDecpos.
@@ -205,6 +206,8 @@ Partial Public Class BRRctvouAdvXgrid
             Txtvou.Focus()
 
         Catch ex As Exception
+            CmdSave.Enabled = m_MRvRightZENNOMEX
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
