@@ -127,10 +127,10 @@ Partial Public Class BRRctvouAdvXgrid
                     ' A failure on one bill shows a message and the loop goes on with the rest.
                     ' Rows deleted above are not put back.
                     Try
-                        ' billdt holds text formatted dd/MM/yyyy by Get_Bills. CDate parses it
-                        ' with the current culture.
+                        ' billdt holds text formatted dd/MM/yyyy by Get_Bills. It is parsed
+                        ' in that exact form.
                         RctDataFn.AddMHashcolZENNOMEX("50", Val(Txtvou.Text), ComputerName, slno,
-                                                  RnullS(gri.Cells("billno").Value), CDate(gri.Cells("billdt").Value),
+                                                  RnullS(gri.Cells("billno").Value), Date.ParseExact(Trim(RnullS(gri.Cells("billdt").Value)), "dd/MM/yyyy", System.Globalization.CultureInfo.CurrentCulture),
                                                  rnull(gri.Cells("adjamt").Value), rnull(gri.Cells("disamt").Value),
                                                  0, 0, Code, RnullS(gri.Cells("bc").Value),
                                                  rnull(gri.Cells("acid").Value), rnull(gri.Cells("brid").Value), RnullS(gri.Cells("avtyp").Value), rnull(gri.Cells("avno").Value),
@@ -143,6 +143,8 @@ Partial Public Class BRRctvouAdvXgrid
             Next
             ColGrid.Tag = ""
         Catch ex As Exception
+            ColGrid.Tag = ""
+            MessageBox.Show(Err.Description)
         End Try
     End Sub
     Private Sub ClearColgrid()
@@ -309,6 +311,7 @@ rowexists:
 
 
             Catch ex As Exception
+                MessageBox.Show(Err.Description)
             End Try
 
 
