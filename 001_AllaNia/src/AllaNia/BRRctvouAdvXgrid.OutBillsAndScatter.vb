@@ -106,7 +106,7 @@ exitloop:
             ' Keystrokes go to whichever window is active, so where focus lands depends on the tab
             ' order.
             SendKeys.Send("{Tab}") : SendKeys.Send("{Tab}") : SendKeys.Send("{Tab}")
-        Catch : End Try
+        Catch : MessageBox.Show(Err.Description) : End Try
     End Sub
     Public Sub scatter()
         Try
