@@ -114,7 +114,8 @@ Partial Public Class BRRctvouAdvXgrid
                         GridView2.RefreshRow(GridView2.FocusedRowHandle)
                         ProfitDataFn.Get_Profit(Trim(TxtPc.Text), Profitdata, DbService1)
                         If Not Profitdata.PrExists Then
-                            If Not (Trim(TxtPc.Text) = "") Then GridView2.SetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns("PCentre"), TxtPc.Text) Else Exit Do
+                            If Not (Trim(TxtPc.Text) = "") Then GridView2.SetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns("PCentre"), TxtPc.Text)
+                            Exit Do
                         Else
                             ' A found profit centre stores its code and name and leaves the loop.
                             ' A blank code also leaves it.
@@ -153,12 +154,12 @@ Partial Public Class BRRctvouAdvXgrid
                 ' characters plus 5 trailing spaces (102 raw) passes the test and is not cut.
                 If Len(Trim(RnullS(e.Value))) > 100 Then
                     ' Remarks are capped at 100 characters and references at 25.
-                    GridView2.SetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns("Remark"), Mid(RnullS(e.Value), 1, 100))
+                    GridView2.SetRowCellValue(GridView2.GetRowHandle(e.ListSourceRowIndex), GridView2.Columns("Remark"), Mid(RnullS(e.Value), 1, 100))
                 End If
             End If
             If e.Column.Name = "colRefNo" Then
                 If Len(Trim(RnullS(e.Value))) > 25 Then
-                    GridView2.SetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns("RefNo"), Mid(RnullS(e.Value), 1, 25))
+                    GridView2.SetRowCellValue(GridView2.GetRowHandle(e.ListSourceRowIndex), GridView2.Columns("RefNo"), Mid(RnullS(e.Value), 1, 25))
                 End If
             End If
 
