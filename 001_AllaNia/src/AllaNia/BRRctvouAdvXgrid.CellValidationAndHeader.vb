@@ -39,8 +39,9 @@ Partial Public Class BRRctvouAdvXgrid
                         End If
                         ' The line's account may not be the same as the header code in TxtCode.
                         If Trim(RnullS(e.Value)) = Trim(TxtCode.Text) Then
-                            LblError.Text = "Duplicate Code"
                             LblError.Text = ""
+                            e.ErrorText = "Duplicate Code"
+                            LblError.Text = "Duplicate Code"
                             e.Valid = False
 
                             Exit Sub
@@ -85,7 +86,7 @@ Partial Public Class BRRctvouAdvXgrid
 
                 Case "colCrAmount"
                     ' A line holds either a credit or a debit. A non-zero credit clears the debit.
-                    If rnull(GridView2.GetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns("CrAmount"))) <> 0 Then
+                    If rnull(e.Value) <> 0 Then
                         GridView2.SetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns("DrAmount"), 0)
                     End If
 
@@ -117,7 +118,7 @@ Partial Public Class BRRctvouAdvXgrid
 
                 Case "colDrAmount"
                     ' A non-zero debit clears the credit on the same line.
-                    If rnull(GridView2.GetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns("DrAmount"))) <> 0 Then
+                    If rnull(e.Value) <> 0 Then
                         GridView2.SetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns("CrAmount"), 0)
                     End If
                     Calc_Total()
@@ -183,6 +184,7 @@ Partial Public Class BRRctvouAdvXgrid
                         Clb = DbService1.fDGetbalance(m_Constring, Trim(RnullS(GridView2.GetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns("AcCode")))), Format(dtpdt.Value, "yyyy-MM-dd"), Trim(RnullS(GridView2.GetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns("Branch")))), "demo_service_user", "YOUR_SERVICE_PASSWORD")
                         ' A negative balance is shown as its absolute value followed by Cr, and
                         ' zero or positive as Dr. For example, -250 shows as 250 Cr.
+                        AcdataFn.GetAcmas(Trim(RnullS(GridView2.GetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns("AcCode")))), Acdata, DbService1)
                         Lblgridbal.Text = ((Acdata.Acnm & " ") & Trim(TransformN(Math.Abs(Clb), 13, m_IDecpos, True, ""))) + IIf(Clb < 0, " Cr", " Dr")
                     End If
 
