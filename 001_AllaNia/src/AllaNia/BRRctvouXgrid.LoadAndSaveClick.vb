@@ -59,8 +59,12 @@ Partial Public Class BRRctvouXgrid
                 If Len(Trim(m_BranchCode)) Then
                     TxtBc.ReadOnly = True
                     TxtBc.Text = m_BranchCode
-                    BrdataFn.GetBrmas(TxtBc.Text, Brdata, DbService1)
-                    LblBc.Text = Brdata.Brnm
+                    Try
+                        BrdataFn.GetBrmas(TxtBc.Text, Brdata, DbService1)
+                        LblBc.Text = Brdata.Brnm
+                    Catch ex As Exception
+                        MessageBox.Show(ex.Message)
+                    End Try
                     TxtBc.TabStop = False
                 End If
                 If Len(Trim(m_UserBranch)) Then
@@ -135,6 +139,7 @@ Partial Public Class BRRctvouXgrid
                 LblCashbal.Text = Trim(TransformN(Math.Abs(Clb), 13, m_IDecpos, True, "")) + IIf(Clb < 0, " Cr", " Dr")
             End If
         Catch
+            If e IsNot Nothing Then e.Cancel = True
         End Try
     End Sub
 
@@ -218,7 +223,9 @@ Partial Public Class BRRctvouXgrid
             ClearAll()
             Txtvou.Focus()
 
-        Catch
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
+            CmdSave.Enabled = m_MRvRight
         End Try
     End Sub
 
