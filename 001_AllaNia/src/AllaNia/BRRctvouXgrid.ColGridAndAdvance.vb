@@ -48,6 +48,8 @@ Partial Public Class BRRctvouXgrid
             End If
             scatter()
         Catch
+            MsgBox(Err.Description)
+            e.Cancel = True
         End Try
     End Sub
     Private Sub dtpdt_Validating(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles dtpdt.Validating
@@ -429,6 +431,7 @@ Partial Public Class BRRctvouXgrid
 
     Private Sub DgvAdv_MouseClick(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles DgvAdv.MouseClick
         ' A click flips the tick on the current row and then recomputes the bill adjustment.
+        If DgvAdv.CurrentRow Is Nothing Then Exit Sub
         If DgvAdv.Rows(DgvAdv.CurrentRow.Index).Cells("Sel").Value = True Then
             DgvAdv.Rows(DgvAdv.CurrentRow.Index).Cells("Sel").Value = False
         Else : DgvAdv.Rows(DgvAdv.CurrentRow.Index).Cells("Sel").Value = True
