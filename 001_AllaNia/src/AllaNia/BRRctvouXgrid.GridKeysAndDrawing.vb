@@ -35,7 +35,7 @@ Partial Public Class BRRctvouXgrid
     Private Sub ColGrid_CellMouseClick(sender As Object, e As DataGridViewCellMouseEventArgs) Handles ColGrid.CellMouseClick
         ' Column 11 is the selection tick. A row already ticked has its adjustment cleared;
         ' otherwise the whole bill amount is adjusted. The collection total is then recalculated.
-        If e.ColumnIndex = 11 Then
+        If e.ColumnIndex = 11 AndAlso e.RowIndex >= 0 Then
             If ColGrid.Rows(e.RowIndex).Cells("Sel").Value = True Then
                 ColGrid.Rows(e.RowIndex).Cells("Adjamt").Value = 0
             Else
@@ -92,6 +92,7 @@ Partial Public Class BRRctvouXgrid
         If view IsNot Nothing Then
             Dim editor As DevExpress.XtraEditors.BaseEdit = view.ActiveEditor
             If editor IsNot Nothing Then
+                RemoveHandler editor.KeyDown, New KeyEventHandler(AddressOf Editor_KeyDown)
                 AddHandler editor.KeyDown, New KeyEventHandler(AddressOf Editor_KeyDown)
             End If
         End If
@@ -239,10 +240,10 @@ Partial Public Class BRRctvouXgrid
             If e.Column.Name = "colRemark" Then
                 ' Remarks are capped at 100 characters and references at 25. The length test uses
                 ' the trimmed text, but the cut keeps the first characters of the untrimmed value.
-                If Len(Trim(RnullS(e.Value))) > 100 Then GridView2.SetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns("Remark"), Mid(RnullS(e.Value), 1, 100))
+                If Len(Trim(RnullS(e.Value))) > 100 Then GridView2.SetRowCellValue(GridView2.GetRowHandle(e.ListSourceRowIndex), GridView2.Columns("Remark"), Mid(RnullS(e.Value), 1, 100))
             End If
             If e.Column.Name = "colRefNo" Then
-                If Len(Trim(RnullS(e.Value))) > 25 Then GridView2.SetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns("RefNo"), Mid(RnullS(e.Value), 1, 25))
+                If Len(Trim(RnullS(e.Value))) > 25 Then GridView2.SetRowCellValue(GridView2.GetRowHandle(e.ListSourceRowIndex), GridView2.Columns("RefNo"), Mid(RnullS(e.Value), 1, 25))
             End If
         Catch ex As Exception
         End Try
