@@ -3,8 +3,8 @@ Partial Public Class BRRctvouXgrid
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Checks account, amount, profit-centre and branch cells as they are edited. Any exception is
-    ''' swallowed, so the edit is accepted as it stands.
+    ''' Checks account, amount, profit-centre and branch cells as they are edited. Any exception
+    ''' rejects the edit, so the editor stays open.
     ''' </summary>
     Private Sub GridView2_ValidatingEditor(ByVal sender As System.Object, ByVal e As DevExpress.XtraEditors.Controls.BaseContainerValidateEditorEventArgs) Handles GridView2.ValidatingEditor
         Dim ob As Double = 0
@@ -127,6 +127,7 @@ Partial Public Class BRRctvouXgrid
                     ' account code already in the row and the voucher date.
                     If ChkBalanc.Checked = True Then
                         Clb = DbService1.fDGetbalance(m_Constring, Trim(Module1.RnullS(GridView2.GetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns.Item("AcCode")))), Format(dtpdt.Value, "yyyy-MM-dd"), Trim(Module1.RnullS(GridView2.GetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns.Item("Branch")))), "DB_USER_PLACEHOLDER", "DB_PASSWORD_PLACEHOLDER")
+                        AcdataFn.GetAcmas(Trim(Module1.RnullS(GridView2.GetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns.Item("AcCode")))), Acdata, DbService1)
                         ' Negative balances are credit: -1500 with two decimals shows as "1500.00
                         ' Cr", and zero shows as Dr.
                         Lblgridbal.Text = Acdata.Acnm + " " + Trim(Module1.TransformN(Math.Abs(Clb), 13, m_IDecpos, True, "")) + IIf(Clb < 0, " Cr", " Dr")
@@ -135,6 +136,7 @@ Partial Public Class BRRctvouXgrid
             End If
 
         Catch ex As Exception
+            e.Valid = False
         End Try
     End Sub
     Private Sub BtnHeaderMin_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnHeaderMin.Click
