@@ -218,12 +218,14 @@ Partial Public Class BRReceiptvoucher
                 End If
             Next
             ' Save is disabled before the call so a second click cannot post the voucher twice.
-            ' SaveData catches its own errors, so ClearAll runs even when the save failed.
+            ' SaveData reports its own errors and rethrows them, so ClearAll runs only when the
+            ' save succeeded.
             CmdSave.Enabled = False
             SaveData()
             ClearAll()
             Txtvou.Focus()
         Catch
+            CmdSave.Enabled = m_MRvRight
         End Try
     End Sub
     Private Sub SaveData()
@@ -323,6 +325,7 @@ Partial Public Class BRReceiptvoucher
 
         Catch
             MsgBox(Err.Description)
+            Throw
         End Try
 
     End Sub
@@ -334,8 +337,8 @@ Partial Public Class BRReceiptvoucher
 
         Try
             Dim rowC As DataGridViewRow
-            ' Tag stays "Y" while rows are written. If the delete throws, the outer Catch leaves
-            ' it set.
+            ' Tag stays "Y" while rows are written. If the delete throws, the outer Catch reports
+            ' the error and clears it.
             ColGrid.Tag = "Y"
             RctDataFn.DelHashcol("M1", Val(Txtvou.Text), slno, DbService1)
             For Each rowC In ColGrid.Rows
@@ -354,7 +357,8 @@ Partial Public Class BRReceiptvoucher
 
 
         Catch
-
+            MessageBox.Show(Err.Description)
+            ColGrid.Tag = ""
         End Try
     End Sub
     ''' <summary>
