@@ -186,9 +186,10 @@ Namespace allaNia
             Dim strn As String
             Dim DC As DataColumn
             Dim TotalAdvamt As Double = 0
-            ' The bill grid stays disabled while the advance panel is open. Both exit paths enable
+            ' The bill grid stays disabled while the advance panel is open. Every exit path enables
             ' it again.
             FraCol.Enabled = False
+            Try
 
 
             Dim dts As DataSet
@@ -266,6 +267,11 @@ Namespace allaNia
             DgvAdv.ReadOnly = True
             FraAdv.Visible = True
             Calc_Advtotal()
+            Catch
+                FraAdv.Visible = False
+                FraCol.Enabled = True
+                MsgBox(Err.Description)
+            End Try
         End Sub
         Private Sub Calc_Advtotal()
             Try
@@ -330,16 +336,18 @@ Namespace allaNia
 
         Private Sub DgvAdv_MouseClick(sender As Object, e As MouseEventArgs) Handles DgvAdv.MouseClick
             ' A click anywhere on a row toggles that row's Sel and then recomputes the totals.
-            If DgvAdv.Rows(DgvAdv.CurrentRow.Index).Cells("Sel").Value = True Then
-                DgvAdv.Rows(DgvAdv.CurrentRow.Index).Cells("Sel").Value = False
+            Dim hit As DataGridView.HitTestInfo = DgvAdv.HitTest(e.X, e.Y)
+            If hit.RowIndex < 0 Then Exit Sub
+            If DgvAdv.Rows(hit.RowIndex).Cells("Sel").Value = True Then
+                DgvAdv.Rows(hit.RowIndex).Cells("Sel").Value = False
             Else
-                DgvAdv.Rows(DgvAdv.CurrentRow.Index).Cells("Sel").Value = True
+                DgvAdv.Rows(hit.RowIndex).Cells("Sel").Value = True
             End If
             Calc_Advtotal()
         End Sub
 
         Private Sub ColGrid_CellMouseClick(sender As Object, e As DataGridViewCellMouseEventArgs) Handles ColGrid.CellMouseClick
-            If e.ColumnIndex = 8 Then
+            If e.ColumnIndex = 8 AndAlso e.RowIndex >= 0 Then
                 If ColGrid.Rows(e.RowIndex).Cells("Sel").Value = True Then
                     ColGrid.Rows(e.RowIndex).Cells("Adjamt").Value = 0
                 Else
