@@ -56,7 +56,7 @@ Partial Public Class BRReceiptvoucher
             ProfitDataFn.Get_Profit(Trim(RnullS(KtFlex1.TextMatrix(KtFlex1.Row, 9))), Profitdata, DbService1)
             If Profitdata.PrExists = False Then
                 If Len(Trim(RnullS(KtFlex1.TextMatrix(KtFlex1.Row, 9)))) > 0 Then
-                    LblError.Text = Trim(RnullS(KtFlex1.TextMatrix(KtFlex1.Row, 1)))
+                    LblError.Text = Trim(RnullS(KtFlex1.TextMatrix(KtFlex1.Row, 9)))
                     m_SrchPROFIT(LblError)
                     KtFlex1.CtlText = LblError.Text
                     KtFlex1.TextMatrix(KtFlex1.Row, 9) = LblError.Text
@@ -119,7 +119,6 @@ Partial Public Class BRReceiptvoucher
                     If Trim(RnullS(KtFlex1.TextMatrix(KtFlex1.Row, 1))) = Trim(TxtCode.Text) Then
                         LblError.Text = "Duplicate Code"
 
-                        LblError.Text = ""
                         KtFlex1.Valid = False
                     Else
 
