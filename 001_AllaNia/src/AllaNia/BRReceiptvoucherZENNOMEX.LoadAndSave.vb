@@ -148,6 +148,7 @@ Partial Public Class BRReceiptvoucherZENNOMEX
                 End If
             End If
         Catch
+            If e IsNot Nothing Then e.Cancel = True
         End Try
     End Sub
 
@@ -180,6 +181,7 @@ Partial Public Class BRReceiptvoucherZENNOMEX
                 TxtBc.Tag = Brdata.Brid
             End If
         Catch
+            If e IsNot Nothing Then e.Cancel = True
         End Try
     End Sub
 
@@ -238,6 +240,7 @@ Partial Public Class BRReceiptvoucherZENNOMEX
             ClearAll()
             Txtvou.Focus()
         Catch
+            CmdSave.Enabled = m_MRvRightZENNOMEX
         End Try
     End Sub
 
@@ -347,6 +350,7 @@ Partial Public Class BRReceiptvoucherZENNOMEX
 
         Catch ex As Exception
             MsgBox(Err.Description)
+            Throw
         End Try
 
     End Sub
