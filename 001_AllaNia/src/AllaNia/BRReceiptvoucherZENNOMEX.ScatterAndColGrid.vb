@@ -304,6 +304,8 @@ Partial Public Class BRReceiptvoucherZENNOMEX
             Call scatter()
 
         Catch
+            MessageBox.Show(Err.Description)
+            e.Cancel = True
         End Try
     End Sub
     Private Sub dtpdt_Validating(sender As System.Object, e As System.ComponentModel.CancelEventArgs) Handles dtpdt.Validating
