@@ -215,6 +215,7 @@ Partial Public Class BRReceiptvoucherZENNOMEX
 
     Private Sub DgvAdv_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles DgvAdv.MouseClick
         ' Any click in the grid flips Sel on the current row, then the totals are recalculated.
+        If DgvAdv.CurrentRow Is Nothing Then Exit Sub
         If DgvAdv.Rows(DgvAdv.CurrentRow.Index).Cells("Sel").Value = True Then
             DgvAdv.Rows(DgvAdv.CurrentRow.Index).Cells("Sel").Value = False
         Else
@@ -224,7 +225,7 @@ Partial Public Class BRReceiptvoucherZENNOMEX
     End Sub
 
     Private Sub ColGrid_CellMouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles ColGrid.CellMouseClick
-        If e.ColumnIndex = 8 Then
+        If e.ColumnIndex = 8 AndAlso e.RowIndex >= 0 Then
             ' Adjamt follows Sel as read when the click arrives. True clears it; otherwise the
             ' full BillAmt is taken.
             If ColGrid.Rows(e.RowIndex).Cells("Sel").Value = True Then
