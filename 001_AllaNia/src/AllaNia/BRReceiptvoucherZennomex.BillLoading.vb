@@ -17,9 +17,9 @@ Partial Public Class BRReceiptvoucherZENNOMEX
                 ' A row is saved only when its adjusted amount plus discount is not zero.
                 If rnull(dr.Cells("adjamt").Value) + rnull(dr.Cells("disamt").Value) <> 0 Then
                     ' Each row has its own Try, so a row that fails (for example a Billdt that
-                    ' CDate cannot read) shows a message and the other rows are still saved.
+                    ' cannot be read as a date) shows a message and the other rows are still saved.
                     Try
-                        RctDataFn.AddMHashcolZENNOMEX("50", Val(Txtvou.Text), ComputerName(), slno, RnullS(dr.Cells("billno").Value), CDate(dr.Cells("billdt").Value), rnull(dr.Cells("adjamt").Value), rnull(dr.Cells("disamt").Value), 0, 0, Code, RnullS(dr.Cells("bc").Value), rnull(dr.Cells("acid").Value), rnull(dr.Cells("brid").Value), RnullS(dr.Cells("avtyp").Value), rnull(dr.Cells("avno").Value), rnull(dr.Cells("asn").Value), DbService1)
+                        RctDataFn.AddMHashcolZENNOMEX("50", Val(Txtvou.Text), ComputerName(), slno, RnullS(dr.Cells("billno").Value), Date.ParseExact(RnullS(dr.Cells("billdt").Value), "dd/MM/yyyy", System.Globalization.CultureInfo.CurrentCulture), rnull(dr.Cells("adjamt").Value), rnull(dr.Cells("disamt").Value), 0, 0, Code, RnullS(dr.Cells("bc").Value), rnull(dr.Cells("acid").Value), rnull(dr.Cells("brid").Value), RnullS(dr.Cells("avtyp").Value), rnull(dr.Cells("avno").Value), rnull(dr.Cells("asn").Value), DbService1)
                     Catch ex As Exception
                         MessageBox.Show(Err.Description)
                     End Try
@@ -27,6 +27,8 @@ Partial Public Class BRReceiptvoucherZENNOMEX
             Next
             ColGrid.Tag = ""
         Catch
+            ColGrid.Tag = ""
+            MessageBox.Show(Err.Description)
         End Try
     End Sub
     ''' <summary>
@@ -173,6 +175,7 @@ Partial Public Class BRReceiptvoucherZENNOMEX
                 Call Calc_Coltotal()
                 ColGrid.Focus()
             Catch
+                MessageBox.Show(Err.Description)
             End Try
         Catch ex As Exception
         End Try
@@ -254,8 +257,8 @@ Partial Public Class BRReceiptvoucherZENNOMEX
             ' include it.
             Dim Selfld As DataColumn = New DataColumn("Select")
             Selfld.DataType = System.Type.GetType("System.Boolean")
-            RtcOUtdt.Columns.Add(Selfld)
             Selfld.DefaultValue = False
+            RtcOUtdt.Columns.Add(Selfld)
             With DgvOut.Columns
                 .Item("Billno").Width = 100
                 .Item("Billno").HeaderText = "Bill No."
@@ -307,6 +310,7 @@ Partial Public Class BRReceiptvoucherZENNOMEX
             System.Windows.Forms.SendKeys.Send("{Tab}")
             System.Windows.Forms.SendKeys.Send("{Tab}")
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 End Class
