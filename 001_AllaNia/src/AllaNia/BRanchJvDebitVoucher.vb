@@ -145,6 +145,7 @@ Nxt:
                 Calc_Coltotal()
                 ColGrid.Focus()
             Catch ex As Exception
+                MessageBox.Show(Err.Description)
             End Try
         Catch ex As Exception
         End Try
@@ -412,6 +413,8 @@ Nxt:
             End If
             scatter()
         Catch ex As Exception
+            MessageBox.Show(Err.Description)
+            e.Cancel = True
         End Try
 
     End Sub
