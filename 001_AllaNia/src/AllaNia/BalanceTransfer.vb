@@ -149,6 +149,7 @@ Public Class BalanceTransfer
         If Len(Trim(txtBc.Text)) = 0 Then
             MsgBox("No branch selected")
             txtBc.Focus()
+            Exit Sub
         End If
         ' There are two separate Yes/No prompts, both defaulting to No, before any database
         ' change.
@@ -457,7 +458,7 @@ Public Class BalanceTransfer
         strsql = strsql + " insert into acmas(ac_cod,ac_nm,ac_pl,ac_typ,ac_gc,ac_untyp,ac_grid) " + vbCrLf
         ' The collate clause is needed because #tempacbal takes the tempdb collation, which may
         ' differ from this database. Only codes not already in ACMAS are added.
-        strsql = strsql + "select ac_cod,ac_nm,ac_pl,ac_typ,ac_gc,ac_untyp,ac_grid from #tempacbal where #tempacbal.ac_cod collate database_Default not in (select ac_cod from acmas)" + vbCrLf
+        strsql = strsql + "select ac_cod,max(ac_nm),max(ac_pl),max(ac_typ),max(ac_gc),max(ac_untyp),max(ac_grid) from #tempacbal where #tempacbal.ac_cod collate database_Default not in (select ac_cod from acmas) group by ac_cod" + vbCrLf
         ' Earlier opening entries for the selected branches and the groups not left out are zeroed
         ' and then deleted. A rerun therefore replaces them instead of adding to them. The delete
         ' removes every zero-amount 'Op' row.
@@ -568,11 +569,17 @@ Public Class BalanceTransfer
         ListGrp.Focus()
     End Sub
     ''' <summary>
-    ''' This rebuilds txtBc as checked branch codes joined by "," with no spaces, the exact form the
+    ''' Unless txtBc is read-only or disabled, this rebuilds it as checked branch codes joined by
+    ''' "," with no spaces, the exact form the
     ''' procedure's list match expects. If nothing is checked, txtBc becomes "".
     ''' </summary>
     Private Sub BtnSok_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSok.Click
         Dim I As Integer
+
+        If txtBc.ReadOnly OrElse Not txtBc.Enabled Then
+            MskDtt.Focus()
+            Exit Sub
+        End If
 
         txtBc.Text = ""
 
