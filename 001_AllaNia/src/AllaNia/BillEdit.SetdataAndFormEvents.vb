@@ -234,11 +234,7 @@ Partial Public Class BillEdit
                 TxtCrCode.Focus()
                 Exit Sub
             End If
-            If MsgBox("Do You Want to Exit", MsgBoxStyle.Question Or MsgBoxStyle.YesNo Or MsgBoxStyle.DefaultButton2) = vbYes Then
-                Me.Close()
-            Else
-                Exit Sub
-            End If
+            Me.Close()
         ElseIf e.KeyCode = Keys.Enter Then
             ' Buttons and grids keep their own Enter handling. Everywhere else Enter moves to the
             ' next control.
@@ -429,12 +425,11 @@ Partial Public Class BillEdit
                     ' paid, returns and redeemed amounts are left out of it. With a bill of 1000
                     ' and rows of 600 and 500, the second row takes the total to 1100, so its rate
                     ' and amount are set to 0 and nothing is kept in part.
-                    If ColTot > Val(LblBIllamt.Text) Then
+                    If ColTot > Val(LblBIllamt.Text) And Amt <> 0 Then
                         ColTot -= Amt
                         PayTot -= Amt
                         ' Once the rate is zeroed, the next pass works out an amount of 0. The
-                        ' loop then exits as long as the earlier rows kept ColTot within the bill
-                        ' amount.
+                        ' loop then exits, since an amount of 0 is not capped again.
                         DgvPay(2, Rn).Value = 0
                         DgvPay(4, Rn).Value = 0
                         LblBalancetopay.Text = TransformN(Val(LblBIllamt.Text) - (PayTot + Val(TxtCashPaid.Text) + Val(LblRtn.Text) + Val(Lblredeemed.Text)), 12, m_IDecpos, True, "")
