@@ -112,6 +112,7 @@ namespace AllaNia.Core.UserControls
         {
             // Clearing Source when the panel is unloaded keeps the media from playing on after
             // removal.
+            _timer.Stop();
             media.Source = null;
         }
 
