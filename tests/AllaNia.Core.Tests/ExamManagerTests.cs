@@ -33,5 +33,22 @@ namespace AllaNia.Core.Tests
             Assert.Equal(new[] { 42, 43 }, questions.Select(x => x.QuestionId));
             Assert.Equal("D", questions[1].Answer);
         }
+
+        [Fact]
+        public void AnExamIsAddedWhenTheExamFileHasABlankLine()
+        {
+            var folder = Path.Combine(Path.GetTempPath(), "allania-exams-" + Guid.NewGuid().ToString("N")) + Path.DirectorySeparatorChar;
+            Directory.CreateDirectory(folder);
+            ExamManager.ExamMainFolder = folder;
+            ExamManager.ExamDataFile = folder + "Exams.txt";
+            File.WriteAllText(ExamManager.ExamDataFile, "1;DENEME 1;5. Sınıf;0;0;1;E1;;;\r\n\r\n", Encoding.Default);
+
+            ExamManager.LoadExams();
+            ExamManager.AddExam("Deneme 2", "5. Sınıf");
+            ExamManager.LoadExams();
+
+            Assert.Equal(new[] { "DENEME 1", "DENEME 2" }, ExamManager.Exams.Select(x => x.ExamName));
+            Assert.Equal(new[] { 1, 2 }, ExamManager.Exams.Select(x => x.Id));
+        }
     }
 }
