@@ -150,7 +150,7 @@ namespace AllaNia.Zoom
             {
                 App.ToolContext.CurrentBook.NextPageClicked += GetNextPage;
                 App.ToolContext.CurrentBook.PreviousPageClicked += GetPreviousPage;
-                App.ToolContext.CurrentBook.GotoPageClicked += OpenBookPage;
+                App.ToolContext.CurrentBook.GotoPageClicked += GotoPage;
                 App.ToolContext.CurrentBook.ShowQuestionClicked += OpenTestPage;
                 App.ToolContext.CurrentBook.ShowQuestionAnswerClicked += ShowQuestionAnswer;
                 App.ToolContext.CurrentBook.TestClosed += CloseTestPageView;
@@ -276,6 +276,16 @@ namespace AllaNia.Zoom
             }
         }
 
+        private void GotoPage(int pageNumber)
+        {
+            // The page left keeps its drawings, saved under its own number before it changes.
+            if (pageNumber <= Book.BookInfo.LastPage && pageNumber > Book.BookInfo.FirstPage)
+            {
+                SaveDrawings($"p_{App.ToolContext.CurrentBook.CurrentPage}");
+                OpenBookPage(pageNumber);
+            }
+        }
+
         public void GetNextPage()
         {
             // In test mode the page buttons step through questions instead.
@@ -381,6 +391,7 @@ namespace AllaNia.Zoom
         private void CloseCropPage()
         {
             Children.Remove(cropPage);
+            App.ToolContext.ClearScreen();
             OpenBookPage(App.ToolContext.CurrentBook.CurrentPage);
             // Applied after OpenBookPage, whose CenterZoom would otherwise override the restored
             // zoom.
