@@ -208,6 +208,29 @@ namespace AllaNia.Avalonia.Tests
             Assert.False(App.ToolContext.ScreenManager.HelpIsVisible);
         }
 
+        [AvaloniaFact]
+        public void Going_to_a_page_keeps_the_drawings_of_the_page_left_under_its_number()
+        {
+            var drawings = AllaNia.Models.Settings.CommonService.GetUserFilesPath("p_1");
+            if (System.IO.File.Exists(drawings))
+                System.IO.File.Delete(drawings);
+            var window = Ui.OpenMainWindow();
+            Ui.Click(window, Ui.Button(window, "Kaldığım Sayfa"));
+            CloseMessageBoxes();
+            Ui.Drag(window, Ui.Find<PainterView>(window, p => p.DataContext == App.ToolContext.DocumentContainer.BookPage),
+                new Point(300, 300), new Point(350, 320));
+
+            Ui.Click(window, Ui.Button(window, " / "));
+            var numPad = Ui.Find<NumPad>(window, n => true);
+            Ui.Click(window, Ui.Button(numPad, "3"));
+            Ui.Click(window, numPad.FindControl<Button>("btnGo"));
+            CloseMessageBoxes();
+
+            Assert.Empty(App.ToolContext.DocumentContainer.BookPage.CurrentContainer.Shapes);
+            Assert.Contains("PainterStroke", System.IO.File.ReadAllText(drawings));
+            System.IO.File.Delete(drawings);
+        }
+
         private static void CloseMessageBoxes()
         {
             foreach (var message in Ui.Windows.OfType<MessageBox>().ToList())
