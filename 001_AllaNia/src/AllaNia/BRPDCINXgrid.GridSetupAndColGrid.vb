@@ -158,6 +158,7 @@ Partial Public Class BRPDCINXgrid
             RctDataFn.GetPDCINCNC(Val(Txtvou.Text), RctData, EditDt, DbService1)
             If RctData.VouExists = False Then
                 Editing = False
+                CmdSave.Enabled = m_MRvRight
             Else
                 If Len(Trim(m_BranchCode)) <> 0 Then
                     If Trim(RctData.Brcod) <> Trim(m_BranchCode) Then

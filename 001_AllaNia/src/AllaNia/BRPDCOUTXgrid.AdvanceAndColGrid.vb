@@ -195,6 +195,7 @@ Partial Public Class BRPDCOUTXgrid
             RctDataFn.GetPDCOUTVouZENNOMEX(Val(Txtvou.Text), RctData, EditDt, DbService1)
             If RctData.VouExists = False Then
                 Editing = False
+                CmdSave.Enabled = m_MPvRight
             Else
                 If Len(Trim(m_BranchCode)) <> 0 Then
                     If Trim(RctData.Brcod) <> Trim(m_BranchCode) Then

@@ -325,6 +325,7 @@ Partial Public Class BRPDCinZENNOMEX
             ' values set by ClearAll.
             If RctData.VouExists = False Then
                 Editing = False
+                CmdSave.Enabled = m_MRvRight
             Else
                 ' When a branch code is set, vouchers from other branches are refused and focus
                 ' stays on the number.

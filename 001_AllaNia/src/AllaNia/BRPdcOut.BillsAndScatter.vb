@@ -392,6 +392,7 @@ NextBill:
             RctDataFn.GetMPDCOUT(Val(Txtvou.Text), RctData, SpDt, DbService1)
             If RctData.VouExists = False Then
                 Editing = False
+                CmdSave.Enabled = m_MPvRight
             Else
                 ' A user tied to a branch can't open another branch's voucher. An empty branch
                 ' code allows all branches.

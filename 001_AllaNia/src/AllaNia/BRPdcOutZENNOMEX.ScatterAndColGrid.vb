@@ -252,6 +252,7 @@ Partial Public Class BRPdcOutZENNOMEX
             Me.RctDataFn.GetPDCOUTVouZENNOMEX(Val(Txtvou.Text), Me.RctData, Me.SpDt, DbService1)
             If RctData.VouExists = False Then
                 Editing = False
+                CmdSave.Enabled = m_MRvRight
             Else
                 ' The branch check applies only when m_BranchCode is set. A voucher from another
                 ' branch is not loaded.
