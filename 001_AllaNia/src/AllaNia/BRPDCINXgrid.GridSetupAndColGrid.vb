@@ -176,6 +176,8 @@ Partial Public Class BRPDCINXgrid
             End If
             scatter()
         Catch
+            MessageBox.Show(Err.Description)
+            e.Cancel = True
         End Try
     End Sub
 

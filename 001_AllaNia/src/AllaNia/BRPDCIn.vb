@@ -165,6 +165,7 @@ Partial Public Class BRPDCIn
             End If
             KtFlex1.Refresh()
         Catch
+            If e IsNot Nothing Then e.Cancel = True
         End Try
     End Sub
 

@@ -213,6 +213,8 @@ Partial Public Class BRPDCOUTXgrid
             End If
             scatter()
         Catch
+            MessageBox.Show(Err.Description)
+            e.Cancel = True
         End Try
     End Sub
 

@@ -120,7 +120,9 @@ Partial Public Class BRPDCOUTXgrid
                 ' shows as Dr.
                 LblCashbal.Text = Trim(TransformN(Math.Abs(Clb), 13, m_IDecpos, True, "")) + IIf(Clb < 0, " Cr", " Dr")
             End If
-        Catch
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
+            If e IsNot Nothing Then e.Cancel = True
         End Try
     End Sub
 

@@ -154,6 +154,7 @@ Partial Public Class BRPDCinZENNOMEX
             End If
             KtFlex1.Refresh()
         Catch
+            If e IsNot Nothing Then e.Cancel = True
         End Try
     End Sub
 

@@ -130,7 +130,9 @@ Partial Public Class BRPdcOut
                 LblCashbal.Text = Trim(TransformN(Math.Abs(CshBal), 13, m_IDecpos, True, "")) & IIf(CshBal < 0, " Cr", " Dr")
             End If
 
-        Catch : End Try
+        Catch
+            If e IsNot Nothing Then e.Cancel = True
+        End Try
     End Sub
 
     Private Sub TxtBc_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TxtBc.KeyDown
