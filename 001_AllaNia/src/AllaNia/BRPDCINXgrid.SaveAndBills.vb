@@ -106,8 +106,8 @@ Partial Public Class BRPDCINXgrid
             RctDataFn.AddPDCINVouZENNOMEX(RctData, RctData.Det, DbService1)
 
         Catch
-            ' Any error is only shown in a message box; the caller is not told the save failed.
-            MsgBox(Err.Description)
+            ' Any error is passed back; the caller shows it and keeps the voucher on screen.
+            Throw
         End Try
     End Sub
 

@@ -100,9 +100,8 @@ Partial Public Class BRPDCOUTXgrid
 
 
         Catch
-            ' Any error ends up here as a message. The caller gets no sign that the save did not
-            ' happen.
-            MsgBox(Err.Description)
+            ' Any error is passed back; the caller shows it and keeps the voucher on screen.
+            Throw
         End Try
     End Sub
     Private Sub Fill_BillBack(ByVal slno As Integer, ByVal Code As String, ByVal Acid As Double, ByVal brid As Double)

@@ -238,6 +238,7 @@ Partial Public Class BRPDCinZENNOMEX
             ClearAll()
             Txtvou.Focus()
         Catch
+            CmdSave.Enabled = m_MRvRight
         End Try
 
     End Sub
@@ -358,7 +359,7 @@ Partial Public Class BRPDCinZENNOMEX
         Catch
             
             MsgBox(Err.Description)
-
+            Throw
 
         End Try
     End Sub
