@@ -378,6 +378,8 @@ Partial Public Class BRPDCIn
             Next
             ColGrid.Tag = ""
         Catch
+            ColGrid.Tag = ""
+            MessageBox.Show(Err.Description)
         End Try
     End Sub
 

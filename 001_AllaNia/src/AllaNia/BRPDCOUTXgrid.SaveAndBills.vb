@@ -127,6 +127,8 @@ Partial Public Class BRPDCOUTXgrid
             Next
             ColGrid.Tag = ""
         Catch
+            ColGrid.Tag = ""
+            MessageBox.Show(Err.Description)
         End Try
     End Sub
     Private Sub ClearColgrid()

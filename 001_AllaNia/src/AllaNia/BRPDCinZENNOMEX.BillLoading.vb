@@ -25,10 +25,10 @@ Partial Public Class BRPDCinZENNOMEX
                     End Try
                 End If
             Next
-            ' Tag returns to "" only when the loop finishes; if the outer catch fires, it stays
-            ' "Y".
+            ' Tag returns to "" when the loop finishes, and in the outer catch.
             ColGrid.Tag = ""
         Catch ex As Exception
+            ColGrid.Tag = ""
             MessageBox.Show(ex.Message)
         End Try
     End Sub

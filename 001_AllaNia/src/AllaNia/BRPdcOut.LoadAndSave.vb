@@ -320,7 +320,10 @@ Partial Public Class BRPdcOut
                 End If
             Next r
             ColGrid.Tag = ""
-        Catch : End Try
+        Catch
+            ColGrid.Tag = ""
+            MessageBox.Show(Err.Description)
+        End Try
     End Sub
 
     Private Sub ClearColgrid()

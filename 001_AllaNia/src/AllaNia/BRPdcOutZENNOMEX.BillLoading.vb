@@ -26,10 +26,11 @@ Partial Public Class BRPdcOutZENNOMEX
 
                 End If
             Next
-            ' If anything outside the inner Try throws, the outer Catch leaves Tag at "Y".
+            ' If anything outside the inner Try throws, the outer Catch clears Tag and shows it.
             ColGrid.Tag = ""
         Catch ex As Exception
-
+            ColGrid.Tag = ""
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
