@@ -76,11 +76,11 @@ Partial Public Class BRPDCINXgrid
             'TO add a boolean column of true false21-Dec-2011
             dgCol = New DataColumn("Select")
             dgCol.DataType = Type.GetType("System.Boolean")
+            dgCol.DefaultValue = False
             RtcOUtdt.Columns.Add(dgCol)
             ' The table is bound again so the grid creates a column for the newly added "Select"
             ' field before the settings below refer to it.
             DgvOut.DataSource = RtcOUtdt
-            dgCol.DefaultValue = False
             ' These names must match RtcOUtdt columns. A missing one throws, and the Catch
             ' then reports the error and exits before the panel is shown.
             With DgvOut.Columns

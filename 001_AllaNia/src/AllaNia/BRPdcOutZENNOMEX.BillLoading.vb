@@ -255,10 +255,10 @@ line1:
             Dim dr As DataColumn
             dr = New DataColumn("Select")
             dr.DataType = System.Type.GetType("System.Boolean")
-            RtcOUtdt.Columns.Add(dr)
-            ' DefaultValue is set after the column is added, so rows already in the table hold
-            ' DBNull in Select. Only rows added later start as False.
+            ' DefaultValue is set before the column is added, so rows already in the table start
+            ' as False too.
             dr.DefaultValue = False
+            RtcOUtdt.Columns.Add(dr)
             With DgvOut.Columns
                 .Item("Billno").Width = 100
                 .Item("Billno").HeaderText = "Bill No."
