@@ -75,6 +75,7 @@ Partial Public Class BRPDCOUTXgrid
 
         ' The bill grid stays locked while the receipt panel is open. The exit and save buttons
         ' unlock it.
+        If ColGrid.CurrentRow Is Nothing Then Exit Sub
         FraCol.Enabled = False
         Dim TotCredMst As Double = 0
 

@@ -85,6 +85,8 @@ Partial Public Class BRPDCOUTXgrid
     Private Sub DgvAdv_MouseClick(sender As Object, e As MouseEventArgs) Handles DgvAdv.MouseClick
         ' Any click in the grid flips Sel on the current row, not the clicked cell, and then
         ' recomputes the advance totals.
+        If DgvAdv.CurrentRow Is Nothing Then Exit Sub
+        If DgvAdv.HitTest(e.X, e.Y).RowIndex < 0 Then Exit Sub
         If DgvAdv.Rows(DgvAdv.CurrentRow.Index).Cells("Sel").Value = True Then
             DgvAdv.Rows(DgvAdv.CurrentRow.Index).Cells("Sel").Value = False
         Else

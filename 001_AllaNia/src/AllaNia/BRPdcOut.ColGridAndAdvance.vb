@@ -210,6 +210,7 @@ Partial Public Class BRPdcOut
         Dim dt As System.Data.DataTable = New System.Data.DataTable
         ' ColGrid stays disabled while the advance panel is open; only BtnAdvExit and BtnAdvsave
         ' enable it again.
+        If ColGrid.CurrentRow Is Nothing Then Exit Sub
         FraCol.Enabled = False
         Dim ds As DataSet
         Dim d As Double = 0
@@ -346,6 +347,8 @@ Partial Public Class BRPdcOut
 
     Private Sub DgvAdv_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles DgvAdv.MouseClick
         ' Any click in the grid flips Sel on the current row, then the totals are redone.
+        If DgvAdv.CurrentRow Is Nothing Then Exit Sub
+        If DgvAdv.HitTest(e.X, e.Y).RowIndex < 0 Then Exit Sub
         If DgvAdv.Rows(DgvAdv.CurrentRow.Index).Cells("Sel").Value = True Then
             DgvAdv.Rows(DgvAdv.CurrentRow.Index).Cells("Sel").Value = False
         Else
@@ -355,7 +358,7 @@ Partial Public Class BRPdcOut
     End Sub
 
     Private Sub ColGrid_CellMouseClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles ColGrid.CellMouseClick
-        If e.ColumnIndex = 8 Then
+        If e.ColumnIndex = 8 AndAlso e.RowIndex >= 0 Then
             If ColGrid.Rows(e.RowIndex).Cells("Sel").Value = True Then
                 ColGrid.Rows(e.RowIndex).Cells("Adjamt").Value = 0
             Else
