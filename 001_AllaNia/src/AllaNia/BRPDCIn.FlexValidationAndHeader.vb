@@ -110,8 +110,8 @@ Partial Public Class BRPDCIn
                 If ChkBalanc.Checked = True Then
                     Clb = DbService1.fDGetbalance(m_Constring, Trim(RnullS(KtFlex1.TextMatrix(KtFlex1.Row, 1))), Format(dtpdt.Value, "yyyy-MM-dd"), Trim(RnullS(KtFlex1.TextMatrix(KtFlex1.Row, 3))), "<DB_USER>", "<DB_PASSWORD>")
                     ' Shows the absolute balance with a suffix: a negative balance gets "Cr", and
-                    ' zero or positive gets "Dr". The name comes from the last account lookup made
-                    ' in column 1.
+                    ' zero or positive gets "Dr". The name is looked up for this row's account.
+                    AcdataFn.GetAcmas(Trim(RnullS(KtFlex1.TextMatrix(KtFlex1.Row, 1))), Acdata, DbService1)
                     Lblgridbal.Text = Acdata.Acnm & " " & Trim(TransformN(Math.Abs(Clb), 13, m_IDecpos, True, "")) + IIf(Clb < 0, " Cr", " Dr")
                 End If
 
