@@ -62,6 +62,7 @@ Partial Public Class BRPDCINXgrid
             GridView2.Columns("CrAmount").DisplayFormat.FormatString = "N" & Trim(Str(m_IDecpos))
             GridView2.Columns("CrAmount").Width = 40
 
+            GridView2.GroupSummary.Clear()
             Dim groupSum1 As New DevExpress.XtraGrid.GridGroupSummaryItem
             groupSum1.FieldName = "DrAmount"
             groupSum1.SummaryType = DevExpress.Data.SummaryItemType.Sum
