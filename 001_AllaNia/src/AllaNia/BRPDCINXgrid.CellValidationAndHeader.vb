@@ -73,6 +73,7 @@ Partial Public Class BRPDCINXgrid
                 If Not rnull(e.Value) = 0.0 Then
                     GridView2.SetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns("DrAmount"), 0)
                 End If
+                GridView2.SetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns("CrAmount"), rnull(e.Value))
                 ' Bills are linked only when the outstanding option is on and the line's unit type
                 ' is "SD".
                 If m_Sysc.Boutstanding Then
