@@ -82,7 +82,7 @@ Partial Public Class BRPDCINXgrid
             If rnull(rw.Cells("adjamt").Value) + rnull(rw.Cells("disamt").Value) <> 0 Then
                 Try
                     RctDataFn.AddMHashcolZENNOMEX("65", Val(Txtvou.Text), ComputerName(), Srno,
-                          RnullS(rw.Cells("billno").Value), rw.Cells("billdt").Value, rnull(rw.Cells("adjamt").Value), rnull(rw.Cells("disamt").Value),
+                          RnullS(rw.Cells("billno").Value), DateTime.ParseExact(RnullS(rw.Cells("billdt").Value), "dd/MM/yyyy", System.Globalization.CultureInfo.CurrentCulture), rnull(rw.Cells("adjamt").Value), rnull(rw.Cells("disamt").Value),
                                 0, 0, ckAcCode, RnullS(rw.Cells("bc").Value), AcId, Brdata.Brid,
                               RnullS(rw.Cells("avtyp").Value),
                               rnull(rw.Cells("avno").Value), rnull(rw.Cells("asn").Value), DbService1)

@@ -126,7 +126,7 @@ Partial Public Class BRPDCINXgrid
                     Try
                         RctDataFn.AddMHashcolZENNOMEX("65", Val(Txtvou.Text), ComputerName(), slno, _
                                                 RnullS(dr.Cells("billno").Value), _
-                                                dr.Cells("billdt").Value, rnull(dr.Cells("adjamt").Value), rnull(dr.Cells("disamt").Value), _
+                                                DateTime.ParseExact(RnullS(dr.Cells("billdt").Value), "dd/MM/yyyy", System.Globalization.CultureInfo.CurrentCulture), rnull(dr.Cells("adjamt").Value), rnull(dr.Cells("disamt").Value), _
                                                 0, 0, Code, RnullS(dr.Cells("bc").Value), rnull(dr.Cells("acid").Value), _
                                                 rnull(dr.Cells("brid").Value), RnullS(dr.Cells("avtyp").Value), rnull(dr.Cells("avno").Value), _
                                                 CInt(rnull(dr.Cells("asn").Value)), DbService1)

@@ -370,7 +370,7 @@ Partial Public Class BRPDCIn
                 ' Only bills with a non-zero adjusted amount plus discount are recorded.
                 If rnull(RowCol.Cells.Item("adjamt").Value) + rnull(RowCol.Cells.Item("disamt").Value) <> 0 Then
                     Try
-                        RctDataFn.AddMHashcol("PX", Val(Txtvou.Text), ComputerName(), slno, RnullS(RowCol.Cells.Item("billno").Value), RowCol.Cells.Item("billdt").Value, rnull(RowCol.Cells.Item("adjamt").Value), rnull(RowCol.Cells.Item("disamt").Value), 0, 0, Code, RnullS(RowCol.Cells.Item("bc").Value), rnull(RowCol.Cells.Item("acid").Value), rnull(RowCol.Cells.Item("brid").Value), DbService1)
+                        RctDataFn.AddMHashcol("PX", Val(Txtvou.Text), ComputerName(), slno, RnullS(RowCol.Cells.Item("billno").Value), DateTime.ParseExact(RnullS(RowCol.Cells.Item("billdt").Value), "dd/MM/yyyy", System.Globalization.CultureInfo.CurrentCulture), rnull(RowCol.Cells.Item("adjamt").Value), rnull(RowCol.Cells.Item("disamt").Value), 0, 0, Code, RnullS(RowCol.Cells.Item("bc").Value), rnull(RowCol.Cells.Item("acid").Value), rnull(RowCol.Cells.Item("brid").Value), DbService1)
                     Catch
                         MessageBox.Show(Err.Description)
                     End Try

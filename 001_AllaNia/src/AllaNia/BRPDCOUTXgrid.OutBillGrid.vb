@@ -66,7 +66,7 @@ Partial Public Class BRPDCOUTXgrid
                 If rnull(mDat.Cells("adjamt").Value) + rnull(mDat.Cells("disamt").Value) <> 0 Then
                     Try
                         RctDataFn.AddMHashcolZENNOMEX("70", Val(Txtvou.Text), ComputerName, mrw1, RnullS(mDat.Cells("billno").Value), _
-                                                 mDat.Cells("billdt").Value, rnull(mDat.Cells("adjamt").Value), _
+                                                 DateTime.ParseExact(RnullS(mDat.Cells("billdt").Value), "dd/MM/yyyy", System.Globalization.CultureInfo.CurrentCulture), rnull(mDat.Cells("adjamt").Value), _
                                                  rnull(mDat.Cells("disamt").Value), 0, 0, mAc, RnullS(mDat.Cells("bc").Value), _
                                                  mAcid, Brdata.Brid, RnullS(mDat.Cells("avtyp").Value), rnull(mDat.Cells("avno").Value), _
                                                  CInt(rnull(mDat.Cells("asn").Value)), DbService1)

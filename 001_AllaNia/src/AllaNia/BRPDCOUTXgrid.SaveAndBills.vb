@@ -117,7 +117,7 @@ Partial Public Class BRPDCOUTXgrid
                 If rnull(row.Cells("adjamt").Value) + rnull(row.Cells("disamt").Value) <> 0.0 Then
                     Try
 
-                        RctDataFn.AddMHashcolZENNOMEX("70", Val(Txtvou.Text), ComputerName(), slno, RnullS(row.Cells("billno").Value), row.Cells("billdt").Value, rnull(row.Cells("adjamt").Value), rnull(row.Cells("disamt").Value), 0, 0, Code, RnullS(row.Cells("bc").Value), rnull(row.Cells("acid").Value), rnull(row.Cells("brid").Value), RnullS(row.Cells("avtyp").Value), rnull(row.Cells("avno").Value), CInt(rnull(row.Cells("asn").Value)), DbService1)
+                        RctDataFn.AddMHashcolZENNOMEX("70", Val(Txtvou.Text), ComputerName(), slno, RnullS(row.Cells("billno").Value), DateTime.ParseExact(RnullS(row.Cells("billdt").Value), "dd/MM/yyyy", System.Globalization.CultureInfo.CurrentCulture), rnull(row.Cells("adjamt").Value), rnull(row.Cells("disamt").Value), 0, 0, Code, RnullS(row.Cells("bc").Value), rnull(row.Cells("acid").Value), rnull(row.Cells("brid").Value), RnullS(row.Cells("avtyp").Value), rnull(row.Cells("avno").Value), CInt(rnull(row.Cells("asn").Value)), DbService1)
                     Catch
                         ' A failed row is reported and the loop goes on, so the other rows are
                         ' still written.

@@ -278,7 +278,7 @@ Partial Public Class BRPDCinZENNOMEX
                 RctDataFn.DelHashcol("65", Val(Txtvou.Text), Mrowfill, DbService1)
                 If rnull(ROW.Cells("adjamt").Value) + rnull(ROW.Cells("disamt").Value) <> 0 Then
                     Try
-                        RctDataFn.AddMHashcolZENNOMEX("65", Val(Txtvou.Text), ComputerName(), Mrowfill, RnullS(ROW.Cells("billno").Value), CDate(ROW.Cells("billdt").Value), rnull(ROW.Cells("adjamt").Value), rnull(ROW.Cells("disamt").Value), 0, 0, Ac, Trim(RnullS(ROW.Cells("bc").Value)), Acid, Brdata.Brid, RnullS(ROW.Cells("avtyp").Value), rnull(ROW.Cells("avno").Value), CInt(rnull(ROW.Cells("asn").Value)), DbService1)
+                        RctDataFn.AddMHashcolZENNOMEX("65", Val(Txtvou.Text), ComputerName(), Mrowfill, RnullS(ROW.Cells("billno").Value), DateTime.ParseExact(RnullS(ROW.Cells("billdt").Value), "dd/MM/yyyy", System.Globalization.CultureInfo.CurrentCulture), rnull(ROW.Cells("adjamt").Value), rnull(ROW.Cells("disamt").Value), 0, 0, Ac, Trim(RnullS(ROW.Cells("bc").Value)), Acid, Brdata.Brid, RnullS(ROW.Cells("avtyp").Value), rnull(ROW.Cells("avno").Value), CInt(rnull(ROW.Cells("asn").Value)), DbService1)
                     Catch ex As Exception
                         ' A failed add is reported, and the loop carries on with the next bill.
                         MessageBox.Show(Err.Description)

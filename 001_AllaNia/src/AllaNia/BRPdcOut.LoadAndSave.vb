@@ -313,7 +313,7 @@ Partial Public Class BRPdcOut
                     ' Each bill is saved inside its own Try, so one failure shows its message and
                     ' the remaining bills are still sent.
                     Try
-                        Call RctDataFn.AddMHashcol("PZ", Val(Txtvou.Text), ComputerName(), slno, RnullS(r.Cells("billno").Value), CDate(r.Cells("billdt").Value), rnull(r.Cells("adjamt").Value), rnull(r.Cells("disamt").Value), 0, 0, Code, RnullS(r.Cells("bc").Value), rnull(r.Cells("acid").Value), rnull(r.Cells("brid").Value), DbService1)
+                        Call RctDataFn.AddMHashcol("PZ", Val(Txtvou.Text), ComputerName(), slno, RnullS(r.Cells("billno").Value), DateTime.ParseExact(RnullS(r.Cells("billdt").Value), "dd/MM/yyyy", System.Globalization.CultureInfo.CurrentCulture), rnull(r.Cells("adjamt").Value), rnull(r.Cells("disamt").Value), 0, 0, Code, RnullS(r.Cells("bc").Value), rnull(r.Cells("acid").Value), rnull(r.Cells("brid").Value), DbService1)
                     Catch
                         MessageBox.Show(Err.Description)
                     End Try

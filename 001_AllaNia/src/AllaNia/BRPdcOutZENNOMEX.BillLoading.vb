@@ -17,7 +17,7 @@ Partial Public Class BRPdcOutZENNOMEX
                 ' and -100 sum to 0 and the row is skipped.
                 If rnull(RowReg.Cells("adjamt").Value) + rnull(RowReg.Cells("disamt").Value) <> 0 Then
                     Try
-                        RctDataFn.AddMHashcolZENNOMEX("70", Val(Txtvou.Text), ComputerName, slno, RnullS(RowReg.Cells("billno").Value), RowReg.Cells("billdt").Value, rnull(RowReg.Cells("adjamt").Value), rnull(RowReg.Cells("disamt").Value), 0, 0, Code, RnullS(RowReg.Cells("bc").Value), rnull(RowReg.Cells("acid").Value), rnull(RowReg.Cells("brid").Value), RnullS(RowReg.Cells("avtyp").Value), rnull(RowReg.Cells("avno").Value), rnull(RowReg.Cells("asn").Value), DbService1)
+                        RctDataFn.AddMHashcolZENNOMEX("70", Val(Txtvou.Text), ComputerName, slno, RnullS(RowReg.Cells("billno").Value), DateTime.ParseExact(RnullS(RowReg.Cells("billdt").Value), "dd/MM/yyyy", System.Globalization.CultureInfo.CurrentCulture), rnull(RowReg.Cells("adjamt").Value), rnull(RowReg.Cells("disamt").Value), 0, 0, Code, RnullS(RowReg.Cells("bc").Value), rnull(RowReg.Cells("acid").Value), rnull(RowReg.Cells("brid").Value), RnullS(RowReg.Cells("avtyp").Value), rnull(RowReg.Cells("avno").Value), rnull(RowReg.Cells("asn").Value), DbService1)
                     Catch ex As Exception
                         ' A failing row shows its error and the loop carries on, so later rows are
                         ' still written.
