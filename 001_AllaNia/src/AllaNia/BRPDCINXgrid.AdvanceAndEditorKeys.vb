@@ -173,6 +173,7 @@ Partial Public Class BRPDCINXgrid
                 LblBillbal.Text = TransformN(Val(LblBillamt.Text) - Val(LblBilladjust.Text), 12, m_IDecpos, True, "")
             Next
         Catch
+            MessageBox.Show(Err.Description)
         End Try
 
     End Sub

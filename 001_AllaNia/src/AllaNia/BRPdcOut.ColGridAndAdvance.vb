@@ -318,7 +318,7 @@ Partial Public Class BRPdcOut
                 LblBillbal.Text = TransformN(Val(LblBillamt.Text) - Val(LblBilladjust.Text), 12, m_IDecpos, True, "")
             Next
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub BtnAdvExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnAdvExit.Click
