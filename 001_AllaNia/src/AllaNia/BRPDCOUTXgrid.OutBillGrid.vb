@@ -47,7 +47,7 @@ Partial Public Class BRPDCOUTXgrid
                     GridView2.SetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns("ChequeDate"), Format(DtpChdt.Value, "yyyy-MM-dd"))
                     GridView2.SetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns("Remark"), "Adjusted Bill No." & RnullS(mDat.Cells("Billno").Value))
                 Else
-                    SpDt.Rows.Add(SpDt.Rows.Count, mAc, mAcname, RnullS(mDat.Cells("bc").Value), Trim(RnullS(mDat.Cells("Billno").Value)), _
+                    SpDt.Rows.Add(SpDt.Rows.Count + 1, mAc, mAcname, RnullS(mDat.Cells("bc").Value), Trim(RnullS(mDat.Cells("Billno").Value)), _
                                   IIf(rnull(mDat.Cells("adjamt").Value) > 0, rnull(mDat.Cells("adjamt").Value), 0), _
                                   IIf(rnull(mDat.Cells("adjamt").Value) < 0, Math.Abs(rnull(mDat.Cells("adjamt").Value)), 0), _
                                   "Adjusted Bill No." & RnullS(mDat.Cells("Billno").Value), Format(DtpChdt.Value, "yyyy-MM-dd"), _
