@@ -159,14 +159,14 @@ Partial Public Class BrJVXgrid
                 ' value cut to its first 100 characters. This runs whenever the cell text is
                 ' drawn.
                 If Len(Trim(RnullS(e.Value))) > 100 Then
-                    GridView2.SetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns("Remark"), Mid(RnullS(e.Value), 1, 100))
+                    GridView2.SetRowCellValue(GridView2.GetRowHandle(e.ListSourceRowIndex), GridView2.Columns("Remark"), Mid(RnullS(e.Value), 1, 100))
                 End If
             End If
 
             If e.Column.Name = "colRefNo" Then
                 ' This uses the same rule as Remark, with a limit of 25 characters.
                 If Len(Trim(RnullS(e.Value))) > 25 Then
-                    GridView2.SetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns("RefNo"), Mid(RnullS(e.Value), 1, 25))
+                    GridView2.SetRowCellValue(GridView2.GetRowHandle(e.ListSourceRowIndex), GridView2.Columns("RefNo"), Mid(RnullS(e.Value), 1, 25))
                 End If
             End If
         Catch ex As Exception
