@@ -401,13 +401,14 @@ Public Class AcPretRegNew
             End If
             BrdataFn.GetBrmas(Trim(txtBc.Text), Brdata, DbService1)
             ' An unknown branch code cancels validation and keeps focus in the box. An empty code
-            ' passes unchecked. An exception from the lookup is caught, so focus may leave.
+            ' passes unchecked. An exception from the lookup also keeps focus in the box.
             If Brdata.BrExists = False Then
                 e.Cancel = True
                 Exit Sub
             End If
             LblBc.Text = Brdata.Brnm
         Catch ex As Exception
+            e.Cancel = True
         End Try
     End Sub
     Private Sub GridView1_FocusedColumnChanged(sender As Object, e As DevExpress.XtraGrid.Views.Base.FocusedColumnChangedEventArgs) Handles GridView1.FocusedColumnChanged

@@ -466,7 +466,7 @@ Public Class AcSalesRetRegNew
                 LblBc.Text = Brdata.Brnm
             End If
         Catch ex As Exception
-
+            e.Cancel = True
         End Try
     End Sub
 

@@ -631,7 +631,7 @@ Public Class AgeOutNew
             End If
             LblBc.Text = Brdata.Brnm
         Catch ex As Exception
-
+            e.Cancel = True
         End Try
 
     End Sub
