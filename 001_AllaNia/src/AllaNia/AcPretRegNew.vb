@@ -377,8 +377,11 @@ Public Class AcPretRegNew
     End Sub
     Private Sub BtnGenerate_Click(sender As Object, e As EventArgs) Handles BtnOk.Click
         BtnOk.Enabled = False
-        Load_Details()
-        BtnOk.Enabled = True
+        Try
+            Load_Details()
+        Finally
+            BtnOk.Enabled = True
+        End Try
     End Sub
     Private Sub btnexit_Click(sender As Object, e As EventArgs) Handles BtnClose.Click
         Me.Close()

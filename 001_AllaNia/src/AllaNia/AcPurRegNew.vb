@@ -345,8 +345,11 @@ Public Class AcPurRegNew
         ' The button stays disabled while the report builds so a second click cannot start another
         ' build.
         BtnOk.Enabled = False
-        Load_Details()
-        BtnOk.Enabled = True
+        Try
+            Load_Details()
+        Finally
+            BtnOk.Enabled = True
+        End Try
     End Sub
     Private Sub btnexit_Click(sender As Object, e As EventArgs) Handles BtnClose.Click
         Me.Close() : Me.Dispose()
