@@ -256,6 +256,10 @@ Public Class AcPurRegNew
             Next
             ' Writes the final group, which the loop above never closes because no later key
             ' follows it.
+            If HeadDt.Rows.Count < 1 Then
+                MsgBox("No records found", MsgBoxStyle.OkOnly)
+                Exit Sub
+            End If
             Slno = Slno + 1
             If OptBill.Checked Then
                 DbService1.Url = m_URL

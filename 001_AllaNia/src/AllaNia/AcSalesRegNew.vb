@@ -353,8 +353,11 @@ Public Class AcSalesRegNew
         Next
 
 
-        ' Flushes the last group, which the loop never writes. This also runs when the detail
-        ' query returned no rows, and then adds one row with zero amounts.
+        ' Flushes the last group, which the loop never writes.
+        If NewDt.Rows.Count < 1 Then
+            MsgBox("No records found")
+            Exit Sub
+        End If
         Slno = Slno + 1
         If OptBill.Checked = True Then
             DbService1.Url = m_URL

@@ -322,6 +322,10 @@ Public Class AcSalesRetRegNew
 
         ' The last group never meets a key change inside the loop, so it is written here with the
         ' same steps as the flush above.
+        If Cdt.Rows.Count < 1 Then
+            MsgBox("No records found")
+            Exit Sub
+        End If
         Slno = Slno + 1
 
         If OptBill.Checked Then
