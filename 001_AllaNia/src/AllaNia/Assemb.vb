@@ -409,7 +409,6 @@ EventExitSub:
                 End If
                 KtFlex1.TextMatrix(KtFlex1.Row, 4) = rnull(Prodata.CPM_UN)
                 KtFlex1.TextMatrix(KtFlex1.Row, 16) = rnull(Prodata.CPM_NRT)
-                KtFlex1.TextMatrix(KtFlex1.Row, 21) = rnull(Prodata.CPM_SRT)
                 KtFlex1.TextMatrix(KtFlex1.Row, 7) = TransformN(rnull(Prodata.CPM_MRP), 12, m_IDecpos, True)
                 KtFlex1.TextMatrix(KtFlex1.Row, 9) = TransformN(rnull(Prodata.Cpm_Tps), 6, 2, True)
                 KtFlex1.TextMatrix(KtFlex1.Row, 19) = TransformN(rnull(Prodata.Cess), 6, 2, True)
