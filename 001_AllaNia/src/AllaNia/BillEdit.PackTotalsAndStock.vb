@@ -289,7 +289,7 @@ Partial Public Class BillEdit
                 .Rows.Add(RnullS(dr("ST_BN")), RnullS(dr("ST_EXP")), TransformN(rnull(dr.Item("ST_QTY")), 10, 3, True, ""), TransformN(rnull(dr.Item("ST_SRT")), 10, m_IDecpos, True, ""), TransformN(rnull(dr.Item("ST_mrp")), 10, m_IDecpos, True, ""), rnull(dr("ST_ID")), RnullS(dr("ST_BARCODE")), Format(Rnulld(dr("ST_DT")), "dd/MM/yyyy"))
             End With
         Next
-        LblStock.Text = TransformN(Tstock, 8, 0, True, "")
+        LblStock.Text = TransformN(TUstock, 8, 0, True, "")
         LblStock.Tag = TUstock
         ' AvgCost is weighted by quantity. For example, 24 units at net 120 per 12 gives 240, and
         ' 240 / 24 = 10. Zero stock divides by 1, so AvgCost is 0.
