@@ -119,6 +119,7 @@ Partial Public Class BillEdit
                     KtFlex1.TextMatrix(KtFlex1.Row, 4) = Val(KtFlex1.CtlText)
                 End If
                 TxtPc.Text = RnullS(KtFlex1.TextMatrix(KtFlex1.Row, 1))
+                ProDataFn.GetProMasCONPRICE(Trim(TxtCrCode.Text), TxtPc.Text, Format(m_Date, "yyyy-MM-dd"), ProData)
                 Qty = rnull(KtFlex1.TextMatrix(KtFlex1.Row, 4))
                 Showstock(IIf(Qty >= 0, 1, 0), 0)
                 DgStock.Focus()
