@@ -56,6 +56,28 @@ Public Class ReportAndStockFaultTests
     End Sub
 
     <Fact>
+    Public Sub Agewise_summary_of_a_party_leaves_out_the_age_columns_of_a_settled_party_before_it()
+        Ui.Run(Sub()
+                   Dim m = T2.Admin()
+                   ' T4B1's old bill and its recent unadjusted receipt net to nothing; T4B2 owes 100.
+                   T2.Account("T4B1", "T4 AGE SETTLED", "SD")
+                   T2.Account("T4B2", "T4 AGE OWING", "SD")
+                   T2.PostJv(New Date(2026, 4, 10), "T4 AGE", "T4B1", "300", "0", "CASH", "0", "300")
+                   T2.PostReceipt(New Date(2026, 12, 1), "T4B1", 300, "T4R1")
+                   T2.PostJv(New Date(2026, 12, 10), "T4 AGE", "T4B2", "100", "0", "CASH", "0", "100")
+                   Dim f = OpenFrom(Of AgeOutNew)(m.AgewiseOutstandingToolStripMenuItem)
+                   f.MskDtt.Value = New Date(2026, 12, 17)
+                   f.ChkUnadj.Checked = True
+                   f.Chksum.Checked = True
+                   f.BtnOk.PerformClick()
+                   Dim t = CType(f.GridControl1.DataSource, DataTable)
+                   Dim b2 = t.Rows.Cast(Of DataRow)().Single(Function(r) Convert.ToString(r("Code")) = "T4B2")
+                   Assert.Equal(100.0, Enumerable.Range(1, 6).Sum(Function(i) Math.Abs(CDbl(b2("BAL" & i)))))
+                   f.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub Bill_edit_left_with_Escape_asks_once()
         Ui.Run(Sub()
                    Dim m = T2.Admin()
