@@ -822,7 +822,7 @@ Partial Public Class Billing
             mDt.Rows.Add(RnullS(Columns.Item("ST_BN")), RnullS(Columns.Item("ST_EXP")), TransformN(rnull(Columns.Item("ST_QTY")), 10, 3, True, ""), TransformN(rnull(Columns.Item("ST_SRT")), 10, m_IDecpos, True, ""), TransformN(rnull(Columns.Item("ST_mrp")), 10, m_IDecpos, True, ""), rnull(Columns.Item("ST_ID")), RnullS(Columns.Item("ST_BARCODE")), Format(Rnulld(Columns.Item("ST_DT")), "dd/MM/yyyy"))
 Nxtd:
         Next
-        LblStock.Text = TransformN(Tstock, 8, 0, True, "")
+        LblStock.Text = TransformN(TUstock, 8, 0, True, "")
         LblStock.Tag = TUstock
         ' The line's column 32 holds the stock its quantity is checked against (Packdisplay).
         KtFlex1.TextMatrix(KtFlex1.Row, 32) = TUstock

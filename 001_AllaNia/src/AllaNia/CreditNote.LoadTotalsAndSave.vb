@@ -313,7 +313,7 @@ Partial Public Class CreditNote
             Next
         End If
 
-        LblStock.Text = TransformN(Tstock, 8, 0, True)
+        LblStock.Text = TransformN(TUstock, 8, 0, True)
         ' The Tag carries the summed batch quantity from every batch row.
         LblStock.Tag = TUstock
         DgStock.EnableHeadersVisualStyles = False

@@ -58,7 +58,7 @@ Partial Public Class DCtoInv
             Tsubitem.Rows.Add(RnullS(Dtrow("ST_BN")), RnullS(Dtrow("ST_EXP")), TransformN(rnull(Dtrow("ST_QTY")), 10, 3), TransformN(rnull(Dtrow("ST_SRT")), 10, Decpos), TransformN(rnull(Dtrow("ST_mrp")), 10, Decpos), rnull(Dtrow("ST_ID")), RnullS(Dtrow("ST_BARCODE")), Format(Rnulld(Dtrow("ST_DT")), "dd/MM/yyyy"))
 flow:
         Next Dtrow
-        LblStock.Text = TransformN(Tstock, 8, 0)
+        LblStock.Text = TransformN(TUstock, 8, 0)
         LblStock.Tag = TUstock
         Me.DgStock.EnableHeadersVisualStyles = False
 

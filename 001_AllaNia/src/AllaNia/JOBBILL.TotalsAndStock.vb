@@ -265,7 +265,7 @@ Partial Public Class JOBBILL
             mDt.Rows.Add(RnullS(Columns.Item("ST_BN")), RnullS(Columns.Item("ST_EXP")), TransformN(rnull(Columns.Item("ST_QTY")), 10, 3, True, ""), TransformN(rnull(Columns.Item("ST_SRT")), 10, m_IDecpos, True, ""), TransformN(rnull(Columns.Item("ST_mrp")), 10, m_IDecpos, True, ""), rnull(Columns.Item("ST_ID")), RnullS(Columns.Item("ST_BARCODE")), Format(Rnulld(Columns.Item("ST_DT")), "dd/MM/yyyy"))
 Nxtd:
         Next
-        LblStock.Text = TransformN(Tstock, 8, 0, True, "")
+        LblStock.Text = TransformN(TUstock, 8, 0, True, "")
         LblStock.Tag = TUstock
 
         DgStock.EnableHeadersVisualStyles = False

@@ -38,7 +38,7 @@ Partial Public Class JOBCONVERSION
         ' current row, which Enter reads); the binding creates the columns that the With block
         ' below looks up by name, so the With block must stay after this line.
         DgStock.DataSource = dtpack
-        LblStock.Text = TransformN(Tstock, 8, 0, True, "")
+        LblStock.Text = TransformN(TUstock, 8, 0, True, "")
         LblStock.Tag = TUstock
         Dim W, X, Z As Double
         DgStock.EnableHeadersVisualStyles = False

@@ -65,7 +65,7 @@ Partial Public Class JOBISSUE
 
         Next
 
-        LblStock.Text = TransformN(Tstock, 8, 0, True)
+        LblStock.Text = TransformN(TUstock, 8, 0, True)
 
         ' When grid columns 1 and 28 of the current row match, that row's column 27 quantity is
         ' added to the shown total.

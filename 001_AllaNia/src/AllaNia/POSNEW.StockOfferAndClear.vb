@@ -56,7 +56,7 @@ Partial Public Class POSNEW
             ' Bound once its rows are in: Mono leaves a grid filled after binding without a current
             ' row, which F12 and a double-click read.
             DgStock.DataSource = Dt2
-            LblStock.Text = TransformN(Tstock, 8, 0, True)
+            LblStock.Text = TransformN(TUstock, 8, 0, True)
             LblStock.Tag = TUstock
 
             ' Columns are generated when Dt2 is bound above, so they can only be styled after the

@@ -252,7 +252,7 @@ Wrt:
                 ' quantity to 3 decimals, date as dd/MM/yyyy.
                 DtOutstock.Rows.Add(RnullS(Record("ST_BN")), RnullS(Record("ST_EXP")), TransformN(rnull(Record("ST_QTY")), 10, 3, True, ""), TransformN(rnull(Record("ST_SRT")), 10, m_IDecpos, True, ""), TransformN(rnull(Record("ST_mrp")), 10, m_IDecpos, True, ""), rnull(Record("ST_ID")), RnullS(Record("ST_BARCODE")), Format(Rnulld(Record("ST_DT")), "dd/MM/yyyy"))
             Next
-            LblStock.Text = TransformN(Tstock, 8, 0, True, "")
+            LblStock.Text = TransformN(TUstock, 8, 0, True, "")
             LblStock.Tag = TUstock
             With DgStock
                 .EnableHeadersVisualStyles = False

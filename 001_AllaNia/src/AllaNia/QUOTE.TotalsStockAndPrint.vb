@@ -162,7 +162,7 @@ Partial Public Class QUOTE
             TUstock = TUstock + rnull(dw.Item("ST_QTY"))
             STdis.Rows.Add(RnullS(dw.Item("ST_BN")), RnullS(dw.Item("ST_EXP")), TransformN(rnull(dw.Item("ST_QTY")), 10, 3), TransformN(rnull(dw.Item("ST_SRT")), 10, Decpos), TransformN(rnull(dw.Item("ST_mrp")), 10, Decpos), rnull(dw.Item("ST_ID")), RnullS(dw.Item("ST_BARCODE")), Format(Rnulld(dw.Item("ST_DT")), "dd/MM/yyyy"))
         Next
-        LblStock.Text = TransformN(Tstock, 8, 0, True)
+        LblStock.Text = TransformN(TUstock, 8, 0, True)
         ' The Tag carries the summed batch quantity for other handlers. The label text comes from
         ' Tstock.
         LblStock.Tag = TUstock

@@ -367,7 +367,7 @@ Partial Public Class RFP
              rnull(dr.Item("ST_ID")), RnullS(dr.Item("ST_BARCODE")), Format(Rnulld(dr.Item("ST_DT")), "dd/MM/yyyy"))
         Next
 
-        LblStock.Text = TransformN(Tstock, 8, 0, True)
+        LblStock.Text = TransformN(TUstock, 8, 0, True)
         LblStock.Tag = TUstock
         DgStock.EnableHeadersVisualStyles = False
         DgStock.ColumnHeadersDefaultCellStyle.BackColor = Color.SteelBlue
