@@ -198,9 +198,6 @@ Partial Public Class Billing
 
                             KtFlex1.TextMatrix(KtFlex1.Row, 4) = rnull(ProData.CPM_UN)
 
-                            ' This runs after the rate-type and export branches, so column 21
-                            ' always ends up holding CPM_SRT unconverted.
-                            KtFlex1.TextMatrix(KtFlex1.Row, 21) = rnull(ProData.CPM_SRT)
                             KtFlex1.TextMatrix(KtFlex1.Row, 7) = TransformN(rnull(ProData.CPM_MRP), 12, Decpos, True)
 
                             KtFlex1.TextMatrix(KtFlex1.Row, 9) = TransformN(rnull(ProData.Cpm_Tps), 6, 2, True)

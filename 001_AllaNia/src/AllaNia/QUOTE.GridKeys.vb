@@ -153,7 +153,6 @@ Partial Public Class QUOTE
                     End If
                     KtFlex1.TextMatrix(KtFlex1.Row, 4) = rnull(ProData.CPM_UN)
                     KtFlex1.TextMatrix(KtFlex1.Row, 16) = rnull(ProData.CPM_NRT)
-                    KtFlex1.TextMatrix(KtFlex1.Row, 21) = rnull(ProData.CPM_SRT)
                     KtFlex1.TextMatrix(KtFlex1.Row, 7) = TransformN(rnull(ProData.CPM_MRP), 12, Decpos, True, "")
                     KtFlex1.TextMatrix(KtFlex1.Row, 9) = TransformN(rnull(ProData.Cpm_Tps), 6, 2, True, "")
                     KtFlex1.TextMatrix(KtFlex1.Row, 19) = TransformN(rnull(ProData.Cess), 6, 2, True, "")
