@@ -21,7 +21,7 @@ Partial Public Class BRPaymentvoucherZENNOMEX
                 ' adjustment 100 with discount -100 sums to 0 and is skipped.
                 If Not (rnull(row.Cells("adjamt").Value) + rnull(row.Cells("disamt").Value) = 0) Then
                     Try
-                        RctDataFn.AddMHashcolZENNOMEX("55", Val(Txtvou.Text), ComputerName(), slno, RnullS(row.Cells("billno").Value), row.Cells("billdt").Value, rnull(row.Cells("adjamt").Value), rnull(row.Cells("disamt").Value), 0, 0, Code, RnullS(row.Cells("bc").Value), rnull(row.Cells("acid").Value), rnull(row.Cells("brid").Value), RnullS(row.Cells("avtyp").Value), rnull(row.Cells("avno").Value), rnull(row.Cells("asn").Value), DbService1)
+                        RctDataFn.AddMHashcolZENNOMEX("55", Val(Txtvou.Text), ComputerName(), slno, RnullS(row.Cells("billno").Value), Date.ParseExact(Trim(RnullS(row.Cells("billdt").Value)), "dd/MM/yyyy", System.Globalization.CultureInfo.CurrentCulture), rnull(row.Cells("adjamt").Value), rnull(row.Cells("disamt").Value), 0, 0, Code, RnullS(row.Cells("bc").Value), rnull(row.Cells("acid").Value), rnull(row.Cells("brid").Value), RnullS(row.Cells("avtyp").Value), rnull(row.Cells("avno").Value), rnull(row.Cells("asn").Value), DbService1)
                     Catch
                         ' A failed row shows its message and the loop carries on with the next
                         ' row. The rows already written stay written.

@@ -216,7 +216,7 @@ Partial Public Class BRPaymentvoucher
         Lbladvbill.Tag = Trim(RnullS(ColGrid.Rows(ColGrid.CurrentRow.Index).Cells("billno").Value))
         LblBillamt.Text = (rnull(ColGrid.Rows(ColGrid.CurrentRow.Index).Cells("billamt").Value) - rnull(ColGrid.Rows(ColGrid.CurrentRow.Index).Cells("adjamt").Value)) - rnull(ColGrid.Rows(ColGrid.CurrentRow.Index).Cells("disamt").Value)
         LblBillamt.Text = TransformN(Val(LblBillamt.Text), 12, m_IDecpos, True, "")
-        LblBillamt.Tag = Format(CDate(Trim(RnullS(ColGrid.Rows(ColGrid.CurrentRow.Index).Cells("billdt").Value))), "yyyy-MM-dd")
+        LblBillamt.Tag = Format(Date.ParseExact(Trim(RnullS(ColGrid.Rows(ColGrid.CurrentRow.Index).Cells("billdt").Value)), "dd/MM/yyyy", System.Globalization.CultureInfo.CurrentCulture), "yyyy-MM-dd")
         Dim ss As String
         DbService1.Url = m_URL
         ss = DbService1.GetUNADJRCT(m_Constring, "2000-01-01", Format(dtpdt.Value, "yyyy-MM-dd"), Trim(TxtBc.Text), Trim(Lblslno.Tag), "service_user", "YOUR_SERVICE_PASSWORD")

@@ -307,7 +307,7 @@ Partial Public Class BRPaymentvoucher
                 If rnull(row.Cells("adjamt").Value) + rnull(row.Cells("disamt").Value) = 0 Then Continue For
                 Try
                     Call RctDataFn.AddMHashcol("M3", Val(Txtvou.Text), ComputerName(), slno, RnullS(row.Cells("billno").Value) _
-                                               , row.Cells("billdt").Value, rnull(row.Cells("adjamt").Value), rnull(row.Cells("disamt").Value), 0, 0, Code, RnullS(row.Cells("bc").Value) _
+                                               , Date.ParseExact(Trim(RnullS(row.Cells("billdt").Value)), "dd/MM/yyyy", System.Globalization.CultureInfo.CurrentCulture), rnull(row.Cells("adjamt").Value), rnull(row.Cells("disamt").Value), 0, 0, Code, RnullS(row.Cells("bc").Value) _
                                                , rnull(row.Cells("acid").Value), rnull(row.Cells("brid").Value), DbService1)
                 Catch Ex As Exception
                     ' A failed bill row is reported and the loop goes on with the next one.

@@ -248,7 +248,7 @@ Partial Public Class BRPaymentvoucherZENNOMEX
                 ' written without its link.
                 If Not rnull(r.Cells("adjamt").Value) + rnull(r.Cells("disamt").Value) = 0 Then
                     Try
-                        RctDataFn.AddMHashcolZENNOMEX("55", Val(Txtvou.Text), ComputerName(), row, RnullS(r.Cells("billno").Value), CDate(r.Cells("billdt").Value), rnull(r.Cells("adjamt").Value), rnull(r.Cells("disamt").Value), 0, 0, Acc, RnullS(r.Cells("bc").Value), Acid, Brdata.Brid, RnullS(r.Cells("avtyp").Value), rnull(r.Cells("avno").Value), rnull(r.Cells("asn").Value), DbService1)
+                        RctDataFn.AddMHashcolZENNOMEX("55", Val(Txtvou.Text), ComputerName(), row, RnullS(r.Cells("billno").Value), Date.ParseExact(Trim(RnullS(r.Cells("billdt").Value)), "dd/MM/yyyy", System.Globalization.CultureInfo.CurrentCulture), rnull(r.Cells("adjamt").Value), rnull(r.Cells("disamt").Value), 0, 0, Acc, RnullS(r.Cells("bc").Value), Acid, Brdata.Brid, RnullS(r.Cells("avtyp").Value), rnull(r.Cells("avno").Value), rnull(r.Cells("asn").Value), DbService1)
                     Catch ex As Exception
                         MessageBox.Show(Err.Description)
                     End Try

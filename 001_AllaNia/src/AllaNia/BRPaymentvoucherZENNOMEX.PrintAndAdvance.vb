@@ -83,7 +83,7 @@ Partial Public Class BRPaymentvoucherZENNOMEX
         LblBillamt.Text = TransformN(Val(LblBillamt.Text), 12, m_IDecpos, True, "")
         ' The bill date must parse as a date. This handler has no Try, so a bad value or a missing
         ' current row raises out of the click.
-        LblBillamt.Tag = Format(CDate(Trim(RnullS(ColGrid.Rows(ColGrid.CurrentRow.Index).Cells("billdt").Value))), "yyyy-MM-dd")
+        LblBillamt.Tag = Format(Date.ParseExact(Trim(RnullS(ColGrid.Rows(ColGrid.CurrentRow.Index).Cells("billdt").Value)), "dd/MM/yyyy", System.Globalization.CultureInfo.CurrentCulture), "yyyy-MM-dd")
         DbService1.Url = m_URL
         Dim d1 As String
         ' Unadjusted receipts are fetched from a fixed start date up to the voucher date for this

@@ -121,7 +121,7 @@ Partial Public Class BRPayvouAdvXgrid
                 ' Nothing is stored when the discount exactly cancels the adjustment.
                 If rnull(R.Cells("adjamt").Value) + rnull(R.Cells("disamt").Value) <> 0 Then
                     Try
-                        RctDataFn.AddMHashcolZENNOMEX("55", Val(Txtvou.Text), CStr(ComputerName()), t, RnullS(R.Cells("billno").Value), CDate(R.Cells("billdt").Value), rnull(R.Cells("adjamt").Value), rnull(R.Cells("disamt").Value), 0, 0, Acno, RnullS(R.Cells("bc").Value), Acid, Brdata.Brid, RnullS(R.Cells("avtyp").Value), rnull(R.Cells("avno").Value), CInt(rnull(R.Cells("asn").Value)), Me.DbService1)
+                        RctDataFn.AddMHashcolZENNOMEX("55", Val(Txtvou.Text), CStr(ComputerName()), t, RnullS(R.Cells("billno").Value), Date.ParseExact(Trim(RnullS(R.Cells("billdt").Value)), "dd/MM/yyyy", System.Globalization.CultureInfo.CurrentCulture), rnull(R.Cells("adjamt").Value), rnull(R.Cells("disamt").Value), 0, 0, Acno, RnullS(R.Cells("bc").Value), Acid, Brdata.Brid, RnullS(R.Cells("avtyp").Value), rnull(R.Cells("avno").Value), CInt(rnull(R.Cells("asn").Value)), Me.DbService1)
                     Catch
                         MessageBox.Show(Err.Description)
                     End Try

@@ -143,7 +143,7 @@ Partial Public Class BRPayvouAdvXgrid
                     ' A failing row shows its message and the loop goes on to the next bill.
                     Try
 
-                        RctDataFn.AddMHashcolZENNOMEX("55", Val(Me.Txtvou.Text), ComputerName(), slno, RnullS(mrow.Cells("billno").Value), mrow.Cells("billdt").Value, rnull(mrow.Cells("adjamt").Value), rnull(mrow.Cells("disamt").Value), 0, 0, Code, RnullS(mrow.Cells("bc").Value), rnull(mrow.Cells("acid").Value), rnull(mrow.Cells("brid").Value), RnullS(mrow.Cells("avtyp").Value), rnull(mrow.Cells("avno").Value), rnull(mrow.Cells("asn").Value), DbService1)
+                        RctDataFn.AddMHashcolZENNOMEX("55", Val(Me.Txtvou.Text), ComputerName(), slno, RnullS(mrow.Cells("billno").Value), Date.ParseExact(Trim(RnullS(mrow.Cells("billdt").Value)), "dd/MM/yyyy", System.Globalization.CultureInfo.CurrentCulture), rnull(mrow.Cells("adjamt").Value), rnull(mrow.Cells("disamt").Value), 0, 0, Code, RnullS(mrow.Cells("bc").Value), rnull(mrow.Cells("acid").Value), rnull(mrow.Cells("brid").Value), RnullS(mrow.Cells("avtyp").Value), rnull(mrow.Cells("avno").Value), rnull(mrow.Cells("asn").Value), DbService1)
 
                     Catch
                         MessageBox.Show(Err.Description)

@@ -313,7 +313,7 @@ Partial Public Class BRPayvouAdvXgrid
         ' The amount still open is billamt - adjamt - disamt, for example 1000 - 600 - 50 = 350.
         LblBillamt.Text = rnull(ColGrid.Rows(ColGrid.CurrentRow.Index).Cells.Item("billamt").Value) - rnull(ColGrid.Rows(ColGrid.CurrentRow.Index).Cells.Item("adjamt").Value) - rnull(ColGrid.Rows(ColGrid.CurrentRow.Index).Cells.Item("disamt").Value)
         LblBillamt.Text = TransformN(Val(LblBillamt.Text), 12, m_IDecpos, True, "")
-        LblBillamt.Tag = Format(CDate(Trim(RnullS(ColGrid.Rows(ColGrid.CurrentRow.Index).Cells.Item("billdt").Value))), "yyyy-MM-dd")
+        LblBillamt.Tag = Format(Date.ParseExact(Trim(RnullS(ColGrid.Rows(ColGrid.CurrentRow.Index).Cells.Item("billdt").Value)), "dd/MM/yyyy", System.Globalization.CultureInfo.CurrentCulture), "yyyy-MM-dd")
         DbService1.Url = m_URL
         Dim DsStr As String
         ' Unadjusted entries are fetched from 2000-01-01 up to the voucher date, for the entered

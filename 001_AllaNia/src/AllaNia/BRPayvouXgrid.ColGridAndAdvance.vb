@@ -227,7 +227,7 @@ Partial Public Class BRPayvouXgrid
         LblBillamt.Text = rnull(ColGrid.Rows(ColGrid.CurrentRow.Index).Cells("billamt").Value) - rnull(ColGrid.Rows(ColGrid.CurrentRow.Index).Cells("adjamt").Value) - rnull(ColGrid.Rows(ColGrid.CurrentRow.Index).Cells("disamt").Value)
         LblBillamt.Text = TransformN(Val(LblBillamt.Text), 12, m_IDecpos)
         ' The bill date is kept in Tag as yyyy-MM-dd.
-        LblBillamt.Tag = Format(CDate(Trim(RnullS(ColGrid.Rows(ColGrid.CurrentRow.Index).Cells("billdt").Value))), "yyyy-MM-dd")
+        LblBillamt.Tag = Format(Date.ParseExact(Trim(RnullS(ColGrid.Rows(ColGrid.CurrentRow.Index).Cells("billdt").Value)), "dd/MM/yyyy", System.Globalization.CultureInfo.CurrentCulture), "yyyy-MM-dd")
 
         DbService1.Url = m_URL
         ' Unadjusted receipts are fetched from a fixed early start date up to the voucher date,

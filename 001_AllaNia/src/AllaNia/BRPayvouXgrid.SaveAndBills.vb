@@ -124,7 +124,7 @@ Partial Public Class BRPayvouXgrid
                         RctDataFn.AddMHashcol("M3", Val(Txtvou.Text),
                             ComputerName(), slno, _
                             RnullS(RowI.Cells("billno").Value), _
-                            RowI.Cells("billdt").Value, _
+                            Date.ParseExact(Trim(RnullS(RowI.Cells("billdt").Value)), "dd/MM/yyyy", System.Globalization.CultureInfo.CurrentCulture), _
                               rnull(RowI.Cells("adjamt").Value), _
                            rnull(RowI.Cells("disamt").Value), 0, 0, _
                             Code, RnullS(RowI.Cells("bc").Value), rnull(RowI.Cells("acid").Value), rnull(RowI.Cells("brid").Value), DbService1)
