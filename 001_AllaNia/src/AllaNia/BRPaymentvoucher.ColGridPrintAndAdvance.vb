@@ -210,6 +210,7 @@ Partial Public Class BRPaymentvoucher
         Dim dt As System.Data.DataTable = New System.Data.DataTable
         ' ColGrid stays disabled while the advance panel is open; only BtnAdvExit and BtnAdvsave
         ' enable it again.
+        If ColGrid.CurrentRow Is Nothing Then Exit Sub
         FraCol.Enabled = False
         Dim ds As DataSet
         Dim d As Double = 0

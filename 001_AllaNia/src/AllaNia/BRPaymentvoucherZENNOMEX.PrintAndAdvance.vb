@@ -74,6 +74,7 @@ Partial Public Class BRPaymentvoucherZENNOMEX
         Dim dvt As New DataTable
         Dim dvb As New DataTable
         Dim q As DataColumn = Nothing
+        If ColGrid.CurrentRow Is Nothing Then Exit Sub
         FraCol.Enabled = False
         Dim bild As Double = 0
         Lbladvbill.Tag = Trim(RnullS(ColGrid.Rows(ColGrid.CurrentRow.Index).Cells("billno").Value))
@@ -81,8 +82,8 @@ Partial Public Class BRPaymentvoucherZENNOMEX
         ' 50 = 650.
         LblBillamt.Text = (rnull(ColGrid.Rows(ColGrid.CurrentRow.Index).Cells("billamt").Value) - rnull(ColGrid.Rows(ColGrid.CurrentRow.Index).Cells("adjamt").Value) - rnull(ColGrid.Rows(ColGrid.CurrentRow.Index).Cells("disamt").Value))
         LblBillamt.Text = TransformN(Val(LblBillamt.Text), 12, m_IDecpos, True, "")
-        ' The bill date must parse as a date. This handler has no Try, so a bad value or a missing
-        ' current row raises out of the click.
+        ' The bill date must parse as a date. This handler has no Try, so a bad value raises out
+        ' of the click.
         LblBillamt.Tag = Format(Date.ParseExact(Trim(RnullS(ColGrid.Rows(ColGrid.CurrentRow.Index).Cells("billdt").Value)), "dd/MM/yyyy", System.Globalization.CultureInfo.CurrentCulture), "yyyy-MM-dd")
         DbService1.Url = m_URL
         Dim d1 As String

@@ -306,6 +306,7 @@ Partial Public Class BRPayvouAdvXgrid
         Dim Adv1 As New DataTable
         Dim Adv As New DataTable
         ' The bill grid is disabled while the advance list is open.
+        If ColGrid.CurrentRow Is Nothing Then Exit Sub
         FraCol.Enabled = False
         Dim Advds As DataSet, Ns As Double = 0
         Dim Adv1col As DataColumn

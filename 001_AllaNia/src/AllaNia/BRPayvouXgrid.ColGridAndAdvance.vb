@@ -221,6 +221,7 @@ Partial Public Class BRPayvouXgrid
         Dim col As DataColumn
         Dim s_bill, s_type As String
         Dim BTot As Double = 0
+        If ColGrid.CurrentRow Is Nothing Then Exit Sub
         FraCol.Enabled = False
         Lbladvbill.Tag = Trim(RnullS(ColGrid.Rows(ColGrid.CurrentRow.Index).Cells("billno").Value))
         ' Open amount = bill - adjusted - discount. Example: 1000 - 400 - 50 = 550.
@@ -368,6 +369,7 @@ Partial Public Class BRPayvouXgrid
     End Sub
     Private Sub DgvAdv_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles DgvAdv.MouseClick
         ' Each click flips Sel on the current row and then recomputes the advance totals.
+        If DgvAdv.CurrentRow Is Nothing Then Exit Sub
         If DgvAdv.Rows(DgvAdv.CurrentRow.Index).Cells("Sel").Value = True Then
             DgvAdv.Rows(DgvAdv.CurrentRow.Index).Cells("Sel").Value = False
         Else
