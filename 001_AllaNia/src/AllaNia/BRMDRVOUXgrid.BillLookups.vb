@@ -271,11 +271,11 @@ NextOutBill:
             DgvOut.ColumnHeadersDefaultCellStyle.ForeColor = Color.White
             mcol = New DataColumn("Select")
             mcol.DataType = Type.GetType("System.Boolean")
+            ' DefaultValue is set before the column is added, so rows already loaded start
+            ' unselected.
+            mcol.DefaultValue = False
             RtcOUtdt.Columns.Add(mcol)
             DgvOut.DataSource = RtcOUtdt
-            ' DefaultValue is set after the column is added and bound, so it applies only to rows
-            ' added from now on.
-            mcol.DefaultValue = False
             With DgvOut.Columns
                 .Item("Billno").Width = 100
                 .Item("Billno").HeaderText = "Bill No."

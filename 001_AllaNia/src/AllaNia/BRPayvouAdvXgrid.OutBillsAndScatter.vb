@@ -87,13 +87,13 @@ br1:
             DgvOut.ColumnHeadersDefaultCellStyle.ForeColor = Color.White
             Newcolu = New DataColumn("Select")
             Newcolu.DataType = System.Type.GetType("System.Boolean")
+            ' The default is set before the column is added, so rows already in the table start
+            ' unselected.
+            Newcolu.DefaultValue = False
             RtcOUtdt.Columns.Add(Newcolu)
 
             ' The grid is bound again so it picks up the Select column that was just added.
             DgvOut.DataSource = RtcOUtdt
-            ' A DataColumn default applies only to rows added from now on. Rows already in the
-            ' table keep a null Select value.
-            Newcolu.DefaultValue = False
 
             ' Header clicks cannot reorder the bill rows.
             For i As Integer = 0 To DgvOut.ColumnCount - 1

@@ -68,10 +68,10 @@ skip:
             DgvOut.ColumnHeadersDefaultCellStyle.ForeColor = Color.White
             Dim chk As New DataColumn("Select")
             chk.DataType = System.Type.GetType("System.Boolean")
+            chk.DefaultValue = False
             RtcOUtdt.Columns.Add(chk)
             ' The table is rebound so the grid picks up the new Select column.
             DgvOut.DataSource = RtcOUtdt
-            chk.DefaultValue = False
             With DgvOut.Columns
                 .Item("Billno").Width = 100
                 .Item("Billno").HeaderText = "Bill No."
