@@ -214,8 +214,9 @@ Partial Public Class BRMDRVOUXgrid
 
     Private Sub DgvOut_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles DgvOut.MouseClick
         Try
-            ' Each click toggles the current row's selection, then the totals are recomputed so
-            ' they match the adjusted amounts.
+            ' A click on the Select column toggles the current row's selection, then the totals
+            ' are recomputed so they match the adjusted amounts.
+            If DgvOut.HitTest(e.X, e.Y).ColumnIndex <> DgvOut.Columns("Select").Index Then Exit Sub
             If rnull(DgvOut.Rows(DgvOut.CurrentRow.Index).Cells("Select").Value) = True Then
                 DgvOut.Rows(DgvOut.CurrentRow.Index).Cells("Select").Value = False
                 DgvOut.CurrentRow.Cells("adjamt").Value = 0 : DgvOut.CurrentRow.Cells("disamt").Value = 0
@@ -233,7 +234,9 @@ Partial Public Class BRMDRVOUXgrid
 
     Private Sub DgvOut_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles DgvOut.MouseDoubleClick
         Try
-            ' Applies the same toggle as a single click, comparing the selection as text.
+            ' Applies the same toggle as a single click on another column, comparing the selection
+            ' as text.
+            If DgvOut.HitTest(e.X, e.Y).ColumnIndex = DgvOut.Columns("Select").Index Then Exit Sub
             If RnullS(DgvOut.Rows(DgvOut.CurrentRow.Index).Cells("Select").Value) = "True" Then
                 DgvOut.Rows(DgvOut.CurrentRow.Index).Cells("Select").Value = False
                 DgvOut.CurrentRow.Cells("adjamt").Value = 0 : DgvOut.CurrentRow.Cells("disamt").Value = 0

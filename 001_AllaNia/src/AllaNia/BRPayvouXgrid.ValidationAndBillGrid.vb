@@ -296,11 +296,12 @@ Partial Public Class BRPayvouXgrid
     End Sub
 
     ''' <summary>
-    ''' A click toggles the current bill's selection, fills or zeroes its amounts as in the check
+    ''' A click on the Select column toggles the current bill's selection, fills or zeroes its amounts as in the check
     ''' box handler, and then recomputes the selected total.
     ''' </summary>
     Private Sub DgvOut_MouseClick(sender As Object, e As MouseEventArgs) Handles DgvOut.MouseClick
         Try
+            If DgvOut.HitTest(e.X, e.Y).ColumnIndex <> DgvOut.Columns("Select").Index Then Exit Sub
             If rnull(DgvOut.Rows(DgvOut.CurrentRow.Index).Cells("Select").Value) = True Then
                 DgvOut.Rows(DgvOut.CurrentRow.Index).Cells("Select").Value = False
                 DgvOut.CurrentRow.Cells("adjamt").Value = 0
@@ -319,10 +320,11 @@ Partial Public Class BRPayvouXgrid
     End Sub
 
     ''' <summary>
-    ''' Does the same toggle as a single click, but tests Select by its text "True".
+    ''' Does the same toggle as a single click on another column, but tests Select by its text "True".
     ''' </summary>
     Private Sub DgvOut_MouseDoubleClick(sender As Object, e As MouseEventArgs) Handles DgvOut.MouseDoubleClick
         Try
+            If DgvOut.HitTest(e.X, e.Y).ColumnIndex = DgvOut.Columns("Select").Index Then Exit Sub
             If RnullS(DgvOut.Rows(DgvOut.CurrentRow.Index).Cells("Select").Value) = "True" Then
                 DgvOut.Rows(DgvOut.CurrentRow.Index).Cells("Select").Value = False
                 DgvOut.CurrentRow.Cells("adjamt").Value = 0
