@@ -39,12 +39,14 @@ Partial Public Class BRMDRVOUXgrid
                         GridView2.SetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns("AcCode"), TxtPc.Text)
                         GridView2.RefreshData()
                         e.Value = TxtPc.Text
+                        AcdataFn.GetAcmas(Trim(TxtPc.Text), Acdata, DbService1)
                     Else
                         ' Nothing was picked, so the cell is cleared and rejected, keeping focus
                         ' on it.
                         e.Value = "" : GridView2.SetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns("AcCode"), TxtPc.Text) : TxtPc.Text = "" : e.Valid = False : Exit Sub
                     End If
-                Else
+                End If
+                If Acdata.AcExists Then
                     GridView2.SetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns("AcCode"), Acdata.Accod)
                     GridView2.SetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns("Description"), Acdata.Acnm & " " & Acdata.Acpl)
                     GridView2.SetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns("Untyp"), Acdata.AcUntyp)
@@ -68,10 +70,12 @@ Partial Public Class BRMDRVOUXgrid
                         GridView2.SetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns("PCentre"), TxtPc.Text)
                         GridView2.RefreshData()
                         e.Value = TxtPc.Text
+                        ProfitDataFn.Get_Profit(Trim(TxtPc.Text), Profitdata, DbService1)
                     Else
                         e.Value = "" : GridView2.SetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns("PCentre"), TxtPc.Text) : TxtPc.Text = "" : e.Valid = False : Exit Sub
                     End If
-                Else
+                End If
+                If Profitdata.PrExists Then
                     GridView2.SetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns("Pcentre"), Profitdata.Prcod)
                     GridView2.SetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns("Name"), Profitdata.Prnm)
                     GridView2.SetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns("Prid"), Profitdata.Prid)
@@ -86,11 +90,13 @@ Partial Public Class BRMDRVOUXgrid
                         GridView2.SetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns("Branch"), TxtPc.Text)
                         GridView2.RefreshData()
                         e.Value = TxtPc.Text
+                        BrdataFn.GetBrmas(Trim(TxtPc.Text), Brdata, DbService1)
                     Else
                         e.Value = "" : GridView2.SetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns("Branch"), TxtPc.Text) : TxtPc.Text = "" : e.Valid = False : Exit Sub
 
                     End If
-                Else
+                End If
+                If Brdata.BrExists Then
                     GridView2.SetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns("Branch"), Brdata.Brcod)
                     GridView2.SetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns("Brid"), Brdata.Brid)
                     ' The balance is taken as of the voucher date for this row's account and
