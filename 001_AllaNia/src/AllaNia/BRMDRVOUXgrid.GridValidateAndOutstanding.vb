@@ -104,8 +104,9 @@ Partial Public Class BRMDRVOUXgrid
                     If ChkBalanc.Checked = True Then
                         Clb = DbService1.fDGetbalance(m_Constring, Trim(RnullS(GridView2.GetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns("AcCode")))), Format(dtpdt.Value, "yyyy-MM-dd"), Trim(RnullS(GridView2.GetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns("Branch")))), "<DB_USER>", "<DB_PASSWORD>")
                         ' A negative balance shows as credit, and zero or positive shows as debit.
-                        ' For example, Clb = -1500 shows 1500 followed by " Cr". The name comes
-                        ' from the most recent account lookup.
+                        ' For example, Clb = -1500 shows 1500 followed by " Cr". The row's account
+                        ' is read again so the name shown belongs to this row.
+                        AcdataFn.GetAcmas(Trim(RnullS(GridView2.GetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns("AcCode")))), Acdata, DbService1)
                         Lblgridbal.Text = Acdata.Acnm & " " + Trim(TransformN(Math.Abs(Clb), 13, m_IDecpos, True)) + IIf(Clb < 0, " Cr", " Dr")
                     End If
                 End If
