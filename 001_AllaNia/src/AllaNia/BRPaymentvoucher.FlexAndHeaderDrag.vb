@@ -98,7 +98,7 @@ Partial Public Class BRPaymentvoucher
                     ' A row may not use the same account code as TxtCode.
                     If Trim(RnullS(KtFlex1.TextMatrix(KtFlex1.Row, 1))) = Trim(TxtCode.Text) Then
                         LblError.Text = "Duplicate Code"
-
+                        MessageBox.Show(LblError.Text)
                         LblError.Text = ""
                         KtFlex1.Valid = False
                     Else
