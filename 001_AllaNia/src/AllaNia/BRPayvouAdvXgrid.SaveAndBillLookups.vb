@@ -7,7 +7,7 @@ Partial Public Class BRPayvouAdvXgrid
 
     ''' <summary>
     ''' This builds the voucher lines as XML from the grid, checks the code and branch, and passes
-    ''' the header and lines to the data service. Any exception is shown as a message.
+    ''' the header and lines to the data service. Any exception goes back to the caller, which shows it.
     ''' </summary>
     Private Sub SaveData()
         Try
@@ -119,7 +119,7 @@ Partial Public Class BRPayvouAdvXgrid
             RctData.LeAmt = Val(TxtAmt.Text)
             RctDataFn.AddMPAYVouZENNOMEX(RctData, RctData.Det, DbService1)
         Catch
-            MsgBox(Err.Description)
+            Throw
         End Try
     End Sub
     'Bills grid handle
