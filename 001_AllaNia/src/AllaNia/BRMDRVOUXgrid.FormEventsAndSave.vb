@@ -232,8 +232,10 @@ Partial Public Class BRMDRVOUXgrid
             SpDt.Columns.Add(New DataColumn("le_brid", GetType(System.String)))
             SpDt.Columns.Add(New DataColumn("le_chn", GetType(System.String)))
             SpDt.Columns.Add(New DataColumn("le_chdt", GetType(System.String)))
+            Dim R0 As Integer = -1
             For i = 0 To GridView2.DataRowCount - 1
                 If Len(Trim(RnullS(GridView2.GetRowCellValue(i, "AcCode")))) <> 0 Then
+                    If R0 < 0 Then R0 = i
                     ' The serial is the grid index plus one, so blank rows leave gaps. If rows 0
                     ' and 2 are filled, they are saved as 1 and 3.
                     SpDt.Rows.Add(i + 1, UCase(RnullS(GridView2.GetRowCellValue(i, "AcCode"))),
@@ -299,10 +301,12 @@ Partial Public Class BRMDRVOUXgrid
             RctData.Brid = Val(TxtBc.Tag)
             RctData.Nar = Trim(TxtNar.Text)
             RctData.Ledt = Format(dtpdt.Value, "yyyy-MM-dd")
-            ' The reference number, opposite code and its id come from the first grid row only.
-            RctData.Lern = Trim(RnullS(GridView2.GetRowCellValue(0, "RefNo")))
-            RctData.Leopc = Trim(RnullS(GridView2.GetRowCellValue(0, "AcCode")))
-            RctData.Opcid = RnullS(GridView2.GetRowCellValue(0, "Acid"))
+            ' The reference number, opposite code and its id come from the first grid row that
+            ' was kept above.
+            If R0 < 0 Then R0 = 0
+            RctData.Lern = Trim(RnullS(GridView2.GetRowCellValue(R0, "RefNo")))
+            RctData.Leopc = Trim(RnullS(GridView2.GetRowCellValue(R0, "AcCode")))
+            RctData.Opcid = RnullS(GridView2.GetRowCellValue(R0, "Acid"))
             RctData.Lechdt = Format(DtpChdt.Value, "yyyy-MM-dd")
             RctData.Lechn = Trim(TxtChn.Text)
 
