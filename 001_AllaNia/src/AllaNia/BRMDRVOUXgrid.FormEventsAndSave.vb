@@ -145,6 +145,7 @@ Partial Public Class BRMDRVOUXgrid
             ' The Tag holds the branch id, which SaveData reads back with Val.
             TxtBc.Tag = Brdata.Brid
         Catch
+            If e IsNot Nothing Then e.Cancel = True
         End Try
     End Sub
 

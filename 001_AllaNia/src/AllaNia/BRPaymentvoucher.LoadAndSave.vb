@@ -103,6 +103,7 @@ Partial Public Class BRPaymentvoucher
             End If
 
         Catch
+            If e IsNot Nothing Then e.Cancel = True
         End Try
     End Sub
 
@@ -135,6 +136,7 @@ Partial Public Class BRPaymentvoucher
             ' SaveData reads this Tag as the branch id.
             TxtBc.Tag = Brdata.Brid
         Catch
+            If e IsNot Nothing Then e.Cancel = True
         End Try
     End Sub
     Private Sub CmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdSave.Click

@@ -145,6 +145,7 @@ Partial Public Class BRPaymentvoucherZENNOMEX
                 LblCashbal.Text = Trim(TransformN(Math.Abs(Clb), 13, m_IDecpos, True, "")) + IIf(Clb < 0, " Cr", " Dr")
             End If
         Catch
+            If e IsNot Nothing Then e.Cancel = True
         End Try
     End Sub
 
@@ -173,6 +174,7 @@ Partial Public Class BRPaymentvoucherZENNOMEX
             ' SaveData reads this id back with Val(TxtBc.Tag).
             TxtBc.Tag = Brdata.Brid
         Catch
+            If e IsNot Nothing Then e.Cancel = True
         End Try
     End Sub
     Private Sub CmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdSave.Click

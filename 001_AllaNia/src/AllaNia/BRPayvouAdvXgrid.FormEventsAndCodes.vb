@@ -145,6 +145,7 @@ Partial Public Class BRPayvouAdvXgrid
             LblBc.Text = Brdata.Brnm
             TxtBc.Tag = Brdata.Brid
         Catch
+            If e IsNot Nothing Then e.Cancel = True
         End Try
     End Sub
     Private Sub CmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdSave.Click
