@@ -318,7 +318,8 @@ Partial Public Class BRPaymentvoucher
             Next
             ColGrid.Tag = ""
         Catch
-
+            MessageBox.Show(Err.Description)
+            ColGrid.Tag = ""
         End Try
     End Sub
 
