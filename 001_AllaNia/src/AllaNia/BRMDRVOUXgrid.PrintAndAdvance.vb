@@ -321,6 +321,7 @@ Partial Public Class BRMDRVOUXgrid
         If vw IsNot Nothing Then
             Dim editor As DevExpress.XtraEditors.BaseEdit = vw.ActiveEditor
             If editor IsNot Nothing Then
+                RemoveHandler editor.KeyDown, AddressOf Editor_KeyDown
                 AddHandler editor.KeyDown, AddressOf Editor_KeyDown
             End If
         End If

@@ -88,6 +88,7 @@ Partial Public Class BRPayvouXgrid
         If view IsNot Nothing Then
             Dim edit As DevExpress.XtraEditors.BaseEdit = view.ActiveEditor
             If edit IsNot Nothing Then
+                RemoveHandler edit.KeyDown, AddressOf Editor_KeyDown
                 AddHandler edit.KeyDown, AddressOf Editor_KeyDown
             End If
         End If
