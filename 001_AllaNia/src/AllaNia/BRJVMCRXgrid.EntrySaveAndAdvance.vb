@@ -31,6 +31,7 @@ Partial Public Class BRJVMCRXgrid
                 LblCashbal.Text = Trim(TransformN(Math.Abs(Clb), 13, m_IDecpos, True, "")) + IIf(Clb < 0, " Cr", " Dr")
             End If
         Catch ex As Exception
+            If e IsNot Nothing Then e.Cancel = True
         End Try
     End Sub
 
@@ -51,6 +52,7 @@ Partial Public Class BRJVMCRXgrid
             ' The Tag keeps the branch id. SaveData reads it back with Val.
             LblBc.Text = Brdata.Brnm : TxtBc.Tag = Brdata.Brid
         Catch ex As Exception
+            If e IsNot Nothing Then e.Cancel = True
         End Try
 
     End Sub

@@ -74,6 +74,7 @@ Partial Public Class BRJvouCedit
                 LblCashbal.Text = Trim(TransformN(Math.Abs(Clb), 13, m_IDecpos, True, "")) + IIf(Clb < 0, " Cr", " Dr")
             End If
         Catch ex As Exception
+            If e IsNot Nothing Then e.Cancel = True
         End Try
     End Sub
 
@@ -86,6 +87,7 @@ Partial Public Class BRJvouCedit
             ' The Tag keeps the branch id.
             LblBc.Text = Brdata.Brnm : TxtBc.Tag = Brdata.Brid
         Catch ex As Exception
+            If e IsNot Nothing Then e.Cancel = True
         End Try
     End Sub
 

@@ -455,7 +455,9 @@ Nxt:
                 LblCashbal.Text = Trim(TransformN(Math.Abs(CshBal), 13, m_IDecpos, True, "")) & IIf(CshBal < 0, " Cr", " Dr")
             End If
 
-        Catch : End Try
+        Catch
+            If e IsNot Nothing Then e.Cancel = True
+        End Try
     End Sub
 
     Private Sub TxtBc_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtBc.Validating
@@ -467,7 +469,9 @@ Nxt:
             If Brdata.BrExists = False Then : e.Cancel = True : Exit Sub : End If
             LblBc.Text = Brdata.Brnm
             TxtBc.Tag = Brdata.Brid
-        Catch : End Try
+        Catch
+            If e IsNot Nothing Then e.Cancel = True
+        End Try
 
     End Sub
 
