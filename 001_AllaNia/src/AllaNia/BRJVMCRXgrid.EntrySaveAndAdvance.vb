@@ -101,7 +101,9 @@ Partial Public Class BRJVMCRXgrid
             Next Ro
             CmdSave.Enabled = False
             Call SaveData() : ClearAll() : Txtvou.Focus()
-        Catch : End Try
+        Catch
+            CmdSave.Enabled = m_MJvCrRight
+        End Try
     End Sub
 
     Private Sub SaveData()
@@ -179,6 +181,7 @@ Partial Public Class BRJVMCRXgrid
 
         Catch ex As Exception
             MsgBox(Err.Description)
+            Throw
         End Try
     End Sub
 
