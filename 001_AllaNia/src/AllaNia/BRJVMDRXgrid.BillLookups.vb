@@ -22,7 +22,7 @@ Partial Public Class BRJVMDRXgrid
                     Try
                         ' A failing row shows its message and the loop moves on, so the other rows
                         ' are still written.
-                        RctDataFn.AddMHashcol("M3", Val(Txtvou.Text), ComputerName(), slno, RnullS(row.Cells("billno").Value), row.Cells("billdt").Value, rnull(row.Cells("adjamt").Value), rnull(row.Cells("disamt").Value), 0, 0, Code, RnullS(row.Cells("bc").Value), rnull(row.Cells("acid").Value), rnull(row.Cells("brid").Value), DbService1)
+                        RctDataFn.AddMHashcol("M3", Val(Txtvou.Text), ComputerName(), slno, RnullS(row.Cells("billno").Value), Date.ParseExact(Trim(RnullS(row.Cells("billdt").Value)), "dd/MM/yyyy", System.Globalization.CultureInfo.CurrentCulture), rnull(row.Cells("adjamt").Value), rnull(row.Cells("disamt").Value), 0, 0, Code, RnullS(row.Cells("bc").Value), rnull(row.Cells("acid").Value), rnull(row.Cells("brid").Value), DbService1)
                     Catch ex As Exception
                         MessageBox.Show(Err.Description)
                     End Try
@@ -30,6 +30,8 @@ Partial Public Class BRJVMDRXgrid
             Next
             ColGrid.Tag = ""
         Catch ex As Exception
+            ColGrid.Tag = ""
+            MessageBox.Show(Err.Description)
         End Try
 
     End Sub
