@@ -182,7 +182,7 @@ LL1:
                 Calc_Coltotal()
                 ColGrid.Focus()
             Catch ex As Exception
-
+                MessageBox.Show(Err.Description)
             End Try
 
         Catch ex As Exception
