@@ -245,6 +245,7 @@ NextRowNot:
             DgvOut.ColumnHeadersDefaultCellStyle.ForeColor = Color.White
             Dim sele As New DataColumn("Select")
             sele.DataType = System.Type.GetType("System.Boolean")
+            sele.DefaultValue = False
             RtcOUtdt.Columns.Add(sele)
             DgvOut.DataSource = RtcOUtdt
             ' Sorting is turned off for every column so the rows stay in the order they were
@@ -252,7 +253,6 @@ NextRowNot:
             For loopcolumn As Integer = 0 To DgvOut.ColumnCount - 1
                 DgvOut.Columns(loopcolumn).SortMode = DataGridViewColumnSortMode.NotSortable
             Next
-            sele.DefaultValue = False
             With DgvOut.Columns
                 .Item("Billno").Width = 100
                 .Item("Billno").HeaderText = "Bill No."
