@@ -184,10 +184,10 @@ Partial Public Class BRJVMDRXgrid
 
 
                 If (Trim(RnullS(DgvOut.Rows.Item(e.RowIndex).Cells("Select").Value)) = "True") Then
-                    DgvOut.CurrentRow.Cells("adjamt").Value = TransformN(rnull(DgvOut.CurrentRow.Cells("billamt").Value), 15, m_IDecpos, True, "")
+                    DgvOut.Rows(e.RowIndex).Cells("adjamt").Value = TransformN(rnull(DgvOut.Rows(e.RowIndex).Cells("billamt").Value), 15, m_IDecpos, True, "")
                 Else
-                    DgvOut.CurrentRow.Cells("adjamt").Value = 0
-                    DgvOut.CurrentRow.Cells("disamt").Value = 0
+                    DgvOut.Rows(e.RowIndex).Cells("adjamt").Value = 0
+                    DgvOut.Rows(e.RowIndex).Cells("disamt").Value = 0
 
                 End If
 
