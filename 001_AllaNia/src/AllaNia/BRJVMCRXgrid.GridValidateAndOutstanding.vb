@@ -249,11 +249,12 @@ Partial Public Class BRJVMCRXgrid
     End Sub
 
     ''' <summary>
-    ''' A double click does the same toggle, reading Select as the text "True".
+    ''' The single click has already toggled the row, so a double click re-applies that state,
+    ''' reading Select as the text "True".
     ''' </summary>
     Private Sub DgvOut_MouseDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles DgvOut.MouseDoubleClick
         Try
-            If RnullS(DgvOut.Rows(DgvOut.CurrentRow.Index).Cells("Select").Value) = "True" Then
+            If RnullS(DgvOut.Rows(DgvOut.CurrentRow.Index).Cells("Select").Value) <> "True" Then
                 DgvOut.Rows(DgvOut.CurrentRow.Index).Cells("Select").Value = False
                 DgvOut.CurrentRow.Cells("adjamt").Value = 0
                 DgvOut.CurrentRow.Cells("disamt").Value = 0
