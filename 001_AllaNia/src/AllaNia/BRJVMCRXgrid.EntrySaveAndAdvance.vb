@@ -476,6 +476,8 @@ Partial Public Class BRJVMCRXgrid
             scatter()
 
         Catch
+            MessageBox.Show(Err.Description)
+            e.Cancel = True
         End Try
     End Sub
 

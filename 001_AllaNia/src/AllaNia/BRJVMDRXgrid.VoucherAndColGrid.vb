@@ -297,6 +297,8 @@ Partial Public Class BRJVMDRXgrid
             scatter()
 
         Catch
+            MessageBox.Show(Err.Description)
+            e.Cancel = True
         End Try
     End Sub
 

@@ -389,7 +389,8 @@ ext:
             scatter()
 
         Catch excp As Exception
-
+            MessageBox.Show(Err.Description)
+            e.Cancel = True
         End Try
     End Sub
 
