@@ -79,9 +79,10 @@ Partial Public Class BRanchJvDebitVoucher
                     ' The balance is for the row's account at the row's branch, as of the voucher
                     ' date, which is passed as yyyy-MM-dd.
                     Clb = DbService1.fDGetbalance(m_Constring, Trim(RnullS(KtFlex1.TextMatrix(KtFlex1.Row, 1))), Format(dtpdt.Value, "yyyy-MM-dd"), Trim(RnullS(KtFlex1.TextMatrix(KtFlex1.Row, 3))), "DB_USER_PLACEHOLDER", "DB_PASSWORD_PLACEHOLDER")
-                    ' The name comes from the last account looked up in column 1. A negative
+                    ' The name comes from this row's account in column 1. A negative
                     ' balance shows as Cr and zero or positive as Dr. For example, -250 shows as
                     ' 250 Cr.
+                    AcdataFn.GetAcmas(Trim(RnullS(KtFlex1.TextMatrix(KtFlex1.Row, 1))), Acdata, DbService1)
                     Lblgridbal.Text = Acdata.Acnm & " " & Trim(TransformN(Math.Abs(Clb), 13, m_IDecpos, True)) & IIf(Clb < 0, " Cr", " Dr")
                 End If
             End If
