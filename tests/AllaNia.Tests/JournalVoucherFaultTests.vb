@@ -1,0 +1,66 @@
+Imports allaNia
+
+''' <summary>Issue 67: the branch-wise journals MCR and MDR (Transactions > Branchwise Journal Voucher MCR/MDR),
+''' a voucher typed into the grid, saved, and opened again by its number.</summary>
+Public Class JournalVoucherFaultTests
+    ''' <summary>A remark longer than the 100 characters the grid shows, kept on a voucher's second line.</summary>
+    Private Shared ReadOnly LongRemark As String = New String("R"c, 60) & New String("Z"c, 70)
+
+    <Fact>
+    Public Sub A_long_remark_on_an_opened_MCR_journal_is_cut_on_its_own_line_and_not_copied_to_the_first()
+        RunWithin(120, Sub()
+                           Dim m = Admin()
+                           Dim f = OpenFrom(Of BRJVMCRXgrid)(m.BranchwiseJvmcr)
+                           SaveTwoLines(f.Txtvou, f.TxtCode, f.TxtBc, f.GridControl2, "CrAmount", f.CmdSave, "JX")
+                           Assert.Equal({"FIRST", Left(LongRemark, 100)}, Remarks(f))
+                           f.Close()
+                       End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub A_long_remark_on_an_opened_MDR_journal_is_cut_on_its_own_line_and_not_copied_to_the_first()
+        RunWithin(120, Sub()
+                           Dim m = Admin()
+                           Dim f = OpenFrom(Of BRJVMDRXgrid)(m.BranchwiseJvMdr)
+                           SaveTwoLines(f.Txtvou, f.TxtCode, f.TxtBc, f.GridControl2, "DrAmount", f.CmdSave, "JY")
+                           Assert.Equal({"FIRST", Left(LongRemark, 100)}, Remarks(f))
+                           f.Close()
+                       End Sub)
+    End Sub
+
+    ''' <summary>Ui.Run with a time limit, so that a screen which stops answering fails its test instead of the run.</summary>
+    Private Shared Sub RunWithin(seconds As Integer, body As Action)
+        Assert.True(Threading.Tasks.Task.Run(Sub() Ui.Run(body)).Wait(TimeSpan.FromSeconds(seconds)), "the screen stopped answering")
+    End Sub
+
+    ''' <summary>Saves a voucher of two lines (C001 remarked FIRST, S001 remarked SECOND) at a branch of the
+    ''' test's own, gives its second line a long remark in the ledger, and opens it again by its number.</summary>
+    Private Shared Sub SaveTwoLines(vou As TextBox, code As TextBox, bc As TextBox, grid As DevExpress.XtraGrid.GridControl,
+                                    amountField As String, save As Button, vtyp As String)
+        Exec("delete from brmas where br_cod='T67'",
+             "insert into brmas (br_cod, br_nm, br_pl, br_bunit) values ('T67', 'T67 BRANCH', 'TOWN', 1)")
+        vou.Select()
+        Dim vn = Val(vou.Text)
+        TypeIn(code, "CASH")
+        bc.Text = "HO"
+        Dim g = Inner(grid)
+        For Each line In {({"C001", "FIRST"}), ({"S001", "SECOND"})}
+            Dim r = g.RowCount - 1
+            Type(g, r, "AcCode", line(0))
+            Type(g, r, "Branch", "T67")
+            Type(g, r, amountField, "25")
+            Type(g, r, "Remark", line(1))
+        Next
+        save.PerformClick()
+        Exec("update ledger set le_rem='" & LongRemark & "' where le_vtyp='" & vtyp & "' and le_vn=" & vn & " and le_cod='S001'")
+        TypeIn(vou, vn.ToString())
+        g.Refresh()
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>The remarks of the screen's lines, in the grid's order.</summary>
+    Private Shared Function Remarks(f As Form) As String()
+        Dim t = CType(Field(f, "SpDt"), DataTable)
+        Return t.Rows.Cast(Of DataRow)().Where(Function(r) Convert.ToString(r("AcCode")) <> "").Select(Function(r) Convert.ToString(r("Remark"))).ToArray()
+    End Function
+End Class
