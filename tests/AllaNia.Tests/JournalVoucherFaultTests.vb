@@ -28,6 +28,47 @@ Public Class JournalVoucherFaultTests
                        End Sub)
     End Sub
 
+    <Fact>
+    Public Sub The_MCR_journal_s_balance_label_names_the_account_of_the_line_whose_branch_is_typed()
+        RunWithin(120, Sub()
+                           Dim m = Admin()
+                           Dim f = OpenFrom(Of BRJVMCRXgrid)(m.BranchwiseJvmcr)
+                           BranchOfFirstLine(f.Txtvou, f.TxtCode, f.ChkBalanc, f.GridControl2)
+                           Assert.StartsWith("ALPHA STORES ", f.Lblgridbal.Text)
+                           f.Close()
+                       End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub The_MDR_journal_s_balance_label_names_the_account_of_the_line_whose_branch_is_typed()
+        RunWithin(120, Sub()
+                           Dim m = Admin()
+                           Dim f = OpenFrom(Of BRJVMDRXgrid)(m.BranchwiseJvMdr)
+                           BranchOfFirstLine(f.Txtvou, f.TxtCode, f.ChkBalanc, f.GridControl2)
+                           Assert.StartsWith("ALPHA STORES ", f.Lblgridbal.Text)
+                           f.Close()
+                       End Sub)
+    End Sub
+
+    ''' <summary>With Balance ticked, types the accounts of two lines (C001, then S001), then goes back to the
+    ''' first line and types its branch, a branch of the test's own.</summary>
+    Private Shared Sub BranchOfFirstLine(vou As TextBox, code As TextBox, balance As CheckBox, grid As DevExpress.XtraGrid.GridControl)
+        Branch()
+        vou.Select()
+        TypeIn(code, "CASH")
+        Click(balance)
+        Dim g = Inner(grid)
+        Type(g, g.RowCount - 1, "AcCode", "C001")
+        Type(g, g.RowCount - 1, "AcCode", "S001")
+        Type(g, 0, "Branch", "T67")
+    End Sub
+
+    ''' <summary>Branch T67, made afresh, for the lines (a line's branch must differ from the header's HO).</summary>
+    Private Shared Sub Branch()
+        Exec("delete from brmas where br_cod='T67'",
+             "insert into brmas (br_cod, br_nm, br_pl, br_bunit) values ('T67', 'T67 BRANCH', 'TOWN', 1)")
+    End Sub
+
     ''' <summary>Ui.Run with a time limit, so that a screen which stops answering fails its test instead of the run.</summary>
     Private Shared Sub RunWithin(seconds As Integer, body As Action)
         Assert.True(Threading.Tasks.Task.Run(Sub() Ui.Run(body)).Wait(TimeSpan.FromSeconds(seconds)), "the screen stopped answering")
@@ -37,8 +78,7 @@ Public Class JournalVoucherFaultTests
     ''' test's own, gives its second line a long remark in the ledger, and opens it again by its number.</summary>
     Private Shared Sub SaveTwoLines(vou As TextBox, code As TextBox, bc As TextBox, grid As DevExpress.XtraGrid.GridControl,
                                     amountField As String, save As Button, vtyp As String)
-        Exec("delete from brmas where br_cod='T67'",
-             "insert into brmas (br_cod, br_nm, br_pl, br_bunit) values ('T67', 'T67 BRANCH', 'TOWN', 1)")
+        Branch()
         vou.Select()
         Dim vn = Val(vou.Text)
         TypeIn(code, "CASH")
