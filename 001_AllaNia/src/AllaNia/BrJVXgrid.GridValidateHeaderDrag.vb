@@ -179,6 +179,7 @@ Partial Public Class BrJVXgrid
                     Clb = DbService1.fDGetbalance(m_Constring, Trim(RnullS(GridView2.GetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns("AcCode")))), Format(dtpdt.Value, "yyyy-MM-dd"), Trim(RnullS(GridView2.GetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns("Branch")))), "SERVICE_USER_PLACEHOLDER", "SERVICE_PASSWORD_PLACEHOLDER")
                     ' A negative balance is shown as its absolute value followed by Cr, otherwise
                     ' Dr; for example, a Clb of -1500 shows 1500 with Cr.
+                    AcdataFn.GetAcmas(Trim(RnullS(GridView2.GetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns("AcCode")))), Acdata, DbService1)
                     Lblgridbal.Text = Acdata.Acnm & " " & Trim(TransformN(Math.Abs(Clb), 13, m_IDecpos, True, "")) + IIf(Clb < 0, " Cr", " Dr")
                 End If
 
