@@ -283,6 +283,7 @@ Partial Public Class BRRctvouAdvXgrid
     ''' recalculated.
     ''' </summary>
     Private Sub DgvAdv_MouseClick(sender As System.Object, e As System.Windows.Forms.MouseEventArgs) Handles DgvAdv.MouseClick
+        If DgvAdv.CurrentRow Is Nothing Then Exit Sub
         If DgvAdv.Rows(DgvAdv.CurrentRow.Index).Cells("Sel").Value = True Then
             DgvAdv.Rows(DgvAdv.CurrentRow.Index).Cells("Sel").Value = False
         Else
@@ -294,7 +295,7 @@ Partial Public Class BRRctvouAdvXgrid
 
     Private Sub ColGrid_CellMouseClick(sender As Object, e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles ColGrid.CellMouseClick
         ' Column 11 is taken to be the tick column.
-        If e.ColumnIndex = 11 Then
+        If e.ColumnIndex = 11 AndAlso e.RowIndex >= 0 Then
             ' The test reads Sel as it stood before this click. A row that was ticked is cleared
             ' to 0, and an unticked row takes its full bill amount.
             If ColGrid.Rows(e.RowIndex).Cells("Sel").Value = True Then
