@@ -67,6 +67,7 @@ Partial Public Class BRRctvouAdvXgrid
             groupSum1.SummaryType = DevExpress.Data.SummaryItemType.Sum
             groupSum1.ShowInGroupColumnFooter = GridView2.Columns("DrAmount")
             groupSum1.DisplayFormat = "{0:n" + m_IDecpos.ToString + "}"
+            GridView2.GroupSummary.Clear()
             GridView2.GroupSummary.Add(groupSum1)
             GridView2.Columns.ColumnByFieldName("DrAmount").SummaryItem.SummaryType = DevExpress.Data.SummaryItemType.Sum
             GridView2.Columns.ColumnByFieldName("DrAmount").SummaryItem.DisplayFormat = "{0:n" + m_IDecpos.ToString + "}"

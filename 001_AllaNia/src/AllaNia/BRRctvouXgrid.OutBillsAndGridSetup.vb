@@ -284,6 +284,7 @@ Next1:
             gridGroupSummaryItem1.SummaryType = DevExpress.Data.SummaryItemType.Sum
             gridGroupSummaryItem1.ShowInGroupColumnFooter = GridView2.Columns.Item("CrAmount")
             gridGroupSummaryItem1.DisplayFormat = "{0:n" + m_IDecpos.ToString + "}"
+            GridView2.GroupSummary.Clear()
             GridView2.GroupSummary.Add(gridGroupSummaryItem1)
             ' The footer shows the sum of the credit amounts, formatted with the same number of
             ' decimals as the cells.
