@@ -103,8 +103,8 @@ Partial Public Class BRReceiptvoucherZENNOMEX
                     ' branch.
                     Clb = DbService1.fDGetbalance(m_Constring, Trim(RnullS(KtFlex1.TextMatrix(KtFlex1.Row, 1))), Format(dtpdt.Value, "yyyy-MM-dd"), Trim(RnullS(KtFlex1.TextMatrix(KtFlex1.Row, 3))), "Galnerel_Kluster", "YOUR_DB_PASSWORD")
                     ' A negative balance is shown as its absolute value with " Cr", a positive one
-                    ' with " Dr". For example, -1500 shows as 1500 Cr. Acdata is whichever account
-                    ' was looked up last.
+                    ' with " Dr". For example, -1500 shows as 1500 Cr.
+                    AcdataFn.GetAcmas(Trim(RnullS(KtFlex1.TextMatrix(KtFlex1.Row, 1))), Acdata, DbService1)
                     Lblgridbal.Text = Acdata.Acnm & " " & Trim(TransformN(System.Math.Abs(Clb), 13, m_IDecpos, True, "")) + IIf(Clb < 0, " Cr", " Dr")
                 End If
             End If
