@@ -116,11 +116,10 @@ Partial Public Class BRReceiptvoucherZENNOMEX
                 TxtNar.Focus()
                 Exit Sub
             End If
-            ' A row may not use the same account as the header code. The message is cleared at
-            ' once and the row is simply refused.
+            ' A row may not use the same account as the header code. The message stays and the
+            ' row is refused.
             If Trim(RnullS(KtFlex1.TextMatrix(KtFlex1.Row, 1))) = Trim(TxtCode.Text) Then
                 LblError.Text = "Duplicate Code"
-                LblError.Text = ""
                 KtFlex1.Valid = False
                 Exit Sub
             End If
