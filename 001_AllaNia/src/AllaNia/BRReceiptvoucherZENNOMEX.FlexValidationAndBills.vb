@@ -299,11 +299,11 @@ Partial Public Class BRReceiptvoucherZENNOMEX
                 ' nonzero.
                 If rnull(rw.Cells("adjamt").Value) + rnull(rw.Cells("disamt").Value) <> 0 Then
                     Try
-                        RctDataFn.AddMHashcolZENNOMEX("50", Val(Txtvou.Text), ComputerName, NewRownm, RnullS(rw.Cells("billno").Value), CDate(rw.Cells("billdt").Value), rnull(rw.Cells("adjamt").Value), rnull(rw.Cells("disamt").Value), 0, 0, Acnm, RnullS(rw.Cells("bc").Value), Bc, Brdata.Brid, RnullS(rw.Cells("avtyp").Value), rnull(rw.Cells("avno").Value), rnull(rw.Cells("asn").Value), DbService1)
+                        RctDataFn.AddMHashcolZENNOMEX("50", Val(Txtvou.Text), ComputerName, NewRownm, RnullS(rw.Cells("billno").Value), Date.ParseExact(RnullS(rw.Cells("billdt").Value), "dd/MM/yyyy", System.Globalization.CultureInfo.CurrentCulture), rnull(rw.Cells("adjamt").Value), rnull(rw.Cells("disamt").Value), 0, 0, Acnm, RnullS(rw.Cells("bc").Value), Bc, Brdata.Brid, RnullS(rw.Cells("avtyp").Value), rnull(rw.Cells("avno").Value), rnull(rw.Cells("asn").Value), DbService1)
 
                     Catch
 
-                        ' A failure, such as an empty bill date in CDate, is shown per bill, and
+                        ' A failure, such as an empty bill date, is shown per bill, and
                         ' the loop goes on with the remaining bills.
                         MessageBox.Show(Err.Description)
 
