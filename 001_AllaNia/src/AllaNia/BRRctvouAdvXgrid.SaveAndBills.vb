@@ -109,8 +109,8 @@ Partial Public Class BRRctvouAdvXgrid
             RctDataFn.AddMRCTVouZENNOMEX(RctData, RctData.Det, DbService1)
 
         Catch ex As Exception
-            ' Any failure, including one inside AddMRCTVouZENNOMEX, ends here with a message only.
-            MsgBox(Err.Description)
+            ' Any failure, including one inside AddMRCTVouZENNOMEX, goes to the caller, which reports it.
+            Throw
         End Try
     End Sub
     Private Sub Fill_BillBack(ByVal slno As Integer, ByVal Code As String, ByVal Acid As Double, ByVal brid As Double)

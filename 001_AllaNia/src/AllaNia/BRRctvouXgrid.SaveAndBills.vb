@@ -83,7 +83,7 @@ Partial Public Class BRRctvouXgrid
             RctDataFn.AddMRCTVou(RctData, RctData.Det, DbService1)
 
         Catch
-            MsgBox(Err.Description)
+            Throw
         End Try
     End Sub
     Private Sub Fill_BillBack(ByVal slno As Integer, ByVal Code As String, ByVal Acid As Double, ByVal brid As Double)
