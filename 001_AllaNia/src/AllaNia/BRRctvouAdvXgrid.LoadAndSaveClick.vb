@@ -129,6 +129,7 @@ Partial Public Class BRRctvouAdvXgrid
                 LblCashbal.Text = Trim(TransformN(Abs(Clb), 13, m_IDecpos, True, "")) & IIf(Clb < 0, " Cr", " Dr")
             End If
         Catch ex As Exception
+            If e IsNot Nothing Then e.Cancel = True
         End Try
 
 
@@ -158,6 +159,7 @@ Partial Public Class BRRctvouAdvXgrid
             LblBc.Text = Brdata.Brnm
             TxtBc.Tag = Brdata.Brid
         Catch ex As Exception
+            If e IsNot Nothing Then e.Cancel = True
         End Try
 
     End Sub

@@ -170,6 +170,7 @@ Partial Public Class BRRctvouXgrid
             ' The branch id is kept in Tag beside the typed code.
             TxtBc.Tag = Brdata.Brid
         Catch
+            If e IsNot Nothing Then e.Cancel = True
         End Try
     End Sub
     Private Sub CmdSave_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CmdSave.Click

@@ -138,6 +138,7 @@ Partial Public Class BRReceiptvoucher
             End If
 
         Catch
+            If e IsNot Nothing Then e.Cancel = True
         End Try
 
     End Sub
@@ -169,6 +170,7 @@ Partial Public Class BRReceiptvoucher
             LblBc.Text = Brdata.Brnm
             TxtBc.Tag = Brdata.Brid
         Catch
+            If e IsNot Nothing Then e.Cancel = True
         End Try
     End Sub
     Private Sub CmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdSave.Click
