@@ -375,6 +375,8 @@ Partial Public Class BRRctvouAdvXgrid
             End If
             scatter()
         Catch
+            MsgBox(Err.Description)
+            e.Cancel = True
         End Try
     End Sub
 

@@ -421,6 +421,8 @@ nextrw:
 
             scatter()
         Catch
+            MsgBox(Err.Description)
+            e.Cancel = True
         End Try
     End Sub
 
