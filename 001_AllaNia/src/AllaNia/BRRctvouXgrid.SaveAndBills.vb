@@ -99,7 +99,7 @@ Partial Public Class BRRctvouXgrid
                 ' is nonzero are stored.
                 If rnull(r.Cells("adjamt").Value) + rnull(r.Cells("disamt").Value) Then
                     Try
-                        RctDataFn.AddMHashcol("M1", Val(Txtvou.Text), ComputerName(), slno, RnullS(r.Cells("billno").Value), r.Cells("billdt").Value, rnull(r.Cells("adjamt").Value), rnull(r.Cells("disamt").Value), 0, 0, Code, RnullS(r.Cells("bc").Value), rnull(r.Cells("acid").Value), rnull(r.Cells("brid").Value), DbService1)
+                        RctDataFn.AddMHashcol("M1", Val(Txtvou.Text), ComputerName(), slno, RnullS(r.Cells("billno").Value), Date.ParseExact(Trim(RnullS(r.Cells("billdt").Value)), "dd/MM/yyyy", Globalization.CultureInfo.CurrentCulture), rnull(r.Cells("adjamt").Value), rnull(r.Cells("disamt").Value), 0, 0, Code, RnullS(r.Cells("bc").Value), rnull(r.Cells("acid").Value), rnull(r.Cells("brid").Value), DbService1)
                     Catch
                         MessageBox.Show(Err.Description)
                     End Try
@@ -108,6 +108,8 @@ Partial Public Class BRRctvouXgrid
             Next
             ColGrid.Tag = ""
         Catch
+            ColGrid.Tag = ""
+            MessageBox.Show(Err.Description)
         End Try
 
 
