@@ -346,7 +346,7 @@ Partial Public Class BRReceiptvoucher
             For Each rowC In ColGrid.Rows
                 If rnull(rowC.Cells("adjamt").Value) + rnull(rowC.Cells("disamt").Value) <> 0 Then
                     Try
-                        RctDataFn.AddMHashcol("M1", Val(Txtvou.Text), ComputerName(), slno, RnullS(rowC.Cells("billno").Value), rowC.Cells("billdt").Value, rnull(rowC.Cells("adjamt").Value), rnull(rowC.Cells("disamt").Value), 0, 0, Code, RnullS(rowC.Cells("bc").Value), rnull(rowC.Cells("acid").Value), rnull(rowC.Cells("brid").Value), DbService1)
+                        RctDataFn.AddMHashcol("M1", Val(Txtvou.Text), ComputerName(), slno, RnullS(rowC.Cells("billno").Value), Date.ParseExact(Trim(RnullS(rowC.Cells("billdt").Value)), "dd/MM/yyyy", Globalization.CultureInfo.CurrentCulture), rnull(rowC.Cells("adjamt").Value), rnull(rowC.Cells("disamt").Value), 0, 0, Code, RnullS(rowC.Cells("bc").Value), rnull(rowC.Cells("acid").Value), rnull(rowC.Cells("brid").Value), DbService1)
                     Catch
                         ' A failed bill row is reported, and the remaining rows are still written.
                         MessageBox.Show(Err.Description)
