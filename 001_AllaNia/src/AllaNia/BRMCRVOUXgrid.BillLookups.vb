@@ -210,8 +210,8 @@ cont:
             DgvOut.ColumnHeadersDefaultCellStyle.ForeColor = Color.White
             myColumn = New DataColumn("Select")
             myColumn.DataType = System.Type.GetType("System.Boolean")
-            RtcOUtdt.Columns.Add(myColumn)
-            DgvOut.DataSource = RtcOUtdt : myColumn.DefaultValue = False
+            myColumn.DefaultValue = False : RtcOUtdt.Columns.Add(myColumn)
+            DgvOut.DataSource = RtcOUtdt
             With DgvOut.Columns
                 .Item("Billno").Width = 100 : .Item("Billno").HeaderText = "Bill No." : .Item("Billno").DisplayIndex = 0 : .Item("Billno").ReadOnly = 1
                 .Item("Billdt").Width = 100 : .Item("Billdt").HeaderText = "Date" : .Item("Billdt").DisplayIndex = 1 : .Item("Billdt").ReadOnly = 1

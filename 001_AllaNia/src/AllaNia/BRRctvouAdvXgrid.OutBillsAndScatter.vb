@@ -67,11 +67,11 @@ exitloop:
             DgvOut.ColumnHeadersDefaultCellStyle.ForeColor = Color.White
             Dim show As New DataColumn("Select")
             show.DataType = Type.GetType("System.Boolean")
+            ' DefaultValue set before the column is added also fills the rows already in the table.
+            show.DefaultValue = False
             RtcOUtdt.Columns.Add(show)
             ' Rebinding makes the grid pick up the column just added.
             DgvOut.DataSource = RtcOUtdt
-            ' DefaultValue only applies to rows added from now on, not rows already in the table.
-            show.DefaultValue = False
 
             For j = 0 To DgvOut.ColumnCount - 1
                 DgvOut.Columns(j).SortMode = DataGridViewColumnSortMode.NotSortable

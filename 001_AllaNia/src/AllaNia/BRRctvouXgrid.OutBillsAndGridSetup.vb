@@ -77,9 +77,9 @@ Next1:
             DgvOut.ColumnHeadersDefaultCellStyle.ForeColor = Color.White
             column = New DataColumn("Select")
             column.DataType = Type.[GetType]("System.Boolean")
+            column.DefaultValue = False
             RtcOUtdt.Columns.Add(column)
             DgvOut.DataSource = RtcOUtdt
-            column.DefaultValue = False
             With DgvOut.Columns
                 .Item("Billno").Width = 100
                 .Item("Billno").HeaderText = "Bill No."
