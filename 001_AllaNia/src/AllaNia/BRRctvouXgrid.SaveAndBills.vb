@@ -248,6 +248,7 @@ exitloop45:
                 ColGrid.Focus()
 
             Catch
+                MessageBox.Show(Err.Description)
             End Try
         Catch ex As Exception
         End Try
