@@ -66,7 +66,7 @@ Partial Public Class BrJVXgrid
                 Exit Sub
             ElseIf GridView2.FocusedColumn.Name = "colDrAmount" Then
                 ' A row keeps only one side, so a non-zero debit clears the credit.
-                If rnull(GridView2.GetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns("DrAmount"))) <> 0 Then
+                If rnull(e.Value) <> 0 Then
                     GridView2.SetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns("CrAmount"), 0)
 
                     ' Payment bills are opened only for SC accounts on the debit side when
@@ -96,7 +96,7 @@ Partial Public Class BrJVXgrid
                 Calc_Total()
                 Exit Sub
             ElseIf GridView2.FocusedColumn.Name = "colCrAmount" Then
-                If rnull(GridView2.GetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns("CrAmount"))) <> 0 Then
+                If rnull(e.Value) <> 0 Then
                     GridView2.SetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns("DrAmount"), 0)
                     ' Outstanding bills are opened only for SD accounts on the credit side when
                     ' bill-wise outstanding is on.
