@@ -39,7 +39,7 @@ Partial Public Class ContraXgrid
                     ' account as the header.
                     If Trim(RnullS(e.Value)) = Trim(TxtCode.Text) Then
                         Me.LblError.Text = "Duplicate Code"
-                        Me.LblError.Text = ""
+                        e.ErrorText = Me.LblError.Text
                         e.Valid = False
                         Exit Sub
                     Else
