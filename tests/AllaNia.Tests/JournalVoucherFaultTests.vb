@@ -1,6 +1,6 @@
 Imports allaNia
 
-''' <summary>Issue 67: the branch-wise journals MCR and MDR (Transactions > Branchwise Journal Voucher MCR/MDR),
+''' <summary>The branch-wise journals (Transactions > Branchwise Journal Voucher, and its MCR and MDR forms),
 ''' a voucher typed into the grid, saved, and opened again by its number.</summary>
 Public Class JournalVoucherFaultTests
     ''' <summary>A remark longer than the 100 characters the grid shows, kept on a voucher's second line.</summary>
@@ -23,6 +23,32 @@ Public Class JournalVoucherFaultTests
                            Dim m = Admin()
                            Dim f = OpenFrom(Of BRJVMDRXgrid)(m.BranchwiseJvMdr)
                            SaveTwoLines(f.Txtvou, f.TxtCode, f.TxtBc, f.GridControl2, "DrAmount", f.CmdSave, "JY")
+                           Assert.Equal({"FIRST", Left(LongRemark, 100)}, Remarks(f))
+                           f.Close()
+                       End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub A_long_remark_on_an_opened_branchwise_journal_is_cut_on_its_own_line_and_not_copied_to_the_first()
+        RunWithin(120, Sub()
+                           Dim m = Admin()
+                           Dim f = OpenFrom(Of BrJVXgrid)(m.BranchwiseJournalVoucher)
+                           f.Txtvou.Select()
+                           Dim vn = Val(f.Txtvou.Text)
+                           f.TxtBc.Text = "HO"
+                           Dim g = Inner(f.GridControl2)
+                           For Each line In {({"BANK1", "DrAmount", "FIRST"}), ({"CASH", "CrAmount", "SECOND"})}
+                               Dim r = g.RowCount - 1
+                               Type(g, r, "AcCode", line(0))
+                               Type(g, r, "Branch", "HO")
+                               Type(g, r, line(1), "25")
+                               Type(g, r, "Remark", line(2))
+                           Next
+                           f.CmdSave.PerformClick()
+                           Exec("update ledger set le_rem='" & LongRemark & "' where le_vtyp='MJ' and le_vn=" & vn & " and le_cod='CASH'")
+                           TypeIn(f.Txtvou, vn.ToString())
+                           g.Refresh()
+                           Application.DoEvents()
                            Assert.Equal({"FIRST", Left(LongRemark, 100)}, Remarks(f))
                            f.Close()
                        End Sub)

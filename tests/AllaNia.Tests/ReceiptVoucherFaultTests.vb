@@ -1,7 +1,7 @@
 Imports System.Threading.Tasks
 Imports allaNia
 
-''' <summary>Faults of the branch-wise receipt screens (issue 67), each entered through its screen as
+''' <summary>Faults of the branch-wise receipt screens, each entered through its screen as
 ''' Mainform opens it.</summary>
 Public Class ReceiptVoucherFaultTests
     <Fact>

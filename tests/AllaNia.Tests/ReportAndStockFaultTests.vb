@@ -1,6 +1,6 @@
 Imports allaNia
 
-''' <summary>Faults of the registers, the agewise outstanding, Balance Transfer and Bill Edit (issue 67).
+''' <summary>Faults of the registers, the agewise outstanding, Balance Transfer and Bill Edit.
 ''' Codes start with T4 so no other test meets them.</summary>
 Public Class ReportAndStockFaultTests
     Private Shared Function Asked(text As String) As Integer
