@@ -22,7 +22,6 @@ Partial Public Class BRMDRVOUXgrid
                 End Try
                 ' A row account may not be the same code as the voucher's header account.
                 If Trim(RnullS(e.Value)) = Trim(TxtCode.Text) Then
-                    Me.LblError.Text = ""
                     e.ErrorText = "Duplicate Code"
                     Me.LblError.Text = "Duplicate Code" : e.Valid = False : Exit Sub
                 End If

@@ -26,7 +26,6 @@ Partial Public Class BRPDCINXgrid
                     LblError.Text = ""
                     e.Valid = False
                 ElseIf Trim(RnullS(e.Value)) = Trim(TxtCode.Text) Then
-                    LblError.Text = ""
                     e.ErrorText = "Duplicate Code"
                     LblError.Text = "Duplicate Code"
                     e.Valid = False

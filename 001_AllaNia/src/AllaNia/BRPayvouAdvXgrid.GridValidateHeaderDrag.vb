@@ -73,7 +73,6 @@ AcCodeCheck:
 
                 ' A row may not use the same code as the header account.
                 If Trim(RnullS(e.Value)) = Trim(TxtCode.Text) Then
-                    LblError.Text = ""
                     e.ErrorText = "Duplicate Code"
                     LblError.Text = "Duplicate Code"
                     e.Valid = False

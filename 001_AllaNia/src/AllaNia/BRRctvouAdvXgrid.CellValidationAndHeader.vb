@@ -39,7 +39,6 @@ Partial Public Class BRRctvouAdvXgrid
                         End If
                         ' The line's account may not be the same as the header code in TxtCode.
                         If Trim(RnullS(e.Value)) = Trim(TxtCode.Text) Then
-                            LblError.Text = ""
                             e.ErrorText = "Duplicate Code"
                             LblError.Text = "Duplicate Code"
                             e.Valid = False

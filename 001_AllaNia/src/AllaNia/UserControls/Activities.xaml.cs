@@ -718,16 +718,12 @@ namespace AllaNia.UserControls
         public void ShowActivityResult()
         {
 
-            // The body runs once. When the user says No to the quit prompt, the method returns
-            // before the flag is set.
-            do
-            {
-                if (!_lastActivity)
-                    if (CommonService.ShowMessage("Are you sure want to quit activities?", "AllaNia",
-                            MessageBoxButton.YesNo,
-                            MessageBoxImage.Question) == MessageBoxResult.No)
-                        return;
-            } while (false);
+            // When the user says No to the quit prompt, the method returns before the flag is set.
+            if (!_lastActivity)
+                if (CommonService.ShowMessage("Are you sure want to quit activities?", "AllaNia",
+                        MessageBoxButton.YesNo,
+                        MessageBoxImage.Question) == MessageBoxResult.No)
+                    return;
 
             _activitiesCompleted = true;
         }
