@@ -277,16 +277,25 @@ Partial Public Class BillEdit
 
     Private Sub DgvPack_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DgvPack.KeyDown
 
-        ' Any error in this handler is skipped silently, so a missing pack row leaves the line
-        ' partly updated.
-        On Error Resume Next
+        ' Pack values are read before the line is changed, so an error leaves the line as it
+        ' was.
+        On Error GoTo PackErr
 
         If e.KeyCode = Keys.Enter Then
-            KtFlex1.TextMatrix(KtFlex1.Row, 4) = Module1.rnull(DgvPack.Item(0, DgvPack.CurrentRow.Index).Value)
+            If DgvPack.CurrentRow Is Nothing Then Exit Sub
+            Dim PackRow As Integer = DgvPack.CurrentRow.Index
+            Dim PackBun As Double = Module1.rnull(DgvPack.Item(0, PackRow).Value)
+            Dim PackRate As Double = 0
+            If ProData.Conprice = 0 Then PackRate = Module1.rnull(DgvPack.Item(3, PackRow).Value)
+            Dim PackRate2 As Double = 0
+            If CmbBtyp.SelectedIndex = 1 Then PackRate2 = Module1.rnull(DgvPack.Item(4, PackRow).Value)
+            Dim PackUom As String = Module1.RnullS(DgvPack.Item(1, PackRow).Value)
+
+            KtFlex1.TextMatrix(KtFlex1.Row, 4) = PackBun
 
             ' The pack rate is taken only when the product has no fixed price.
             If ProData.Conprice = 0 Then
-                KtFlex1.TextMatrix(KtFlex1.Row, 6) = Module1.rnull(DgvPack.Item(3, DgvPack.CurrentRow.Index).Value)
+                KtFlex1.TextMatrix(KtFlex1.Row, 6) = PackRate
 
             End If
 
@@ -294,11 +303,11 @@ Partial Public Class BillEdit
             ' For bill type index 1 the rate comes from pack column 4, replacing any rate set
             ' above whatever the product's price setting.
             If CmbBtyp.SelectedIndex = 1 Then
-                KtFlex1.TextMatrix(KtFlex1.Row, 6) = Module1.rnull(DgvPack.Item(4, DgvPack.CurrentRow.Index).Value)
+                KtFlex1.TextMatrix(KtFlex1.Row, 6) = PackRate2
 
             End If
 
-            KtFlex1.TextMatrix(KtFlex1.Row, 26) = Module1.RnullS(DgvPack.Item(1, DgvPack.CurrentRow.Index).Value)
+            KtFlex1.TextMatrix(KtFlex1.Row, 26) = PackUom
             Dim TotalQty As Double = Module1.rnull(KtFlex1.TextMatrix(KtFlex1.Row, 3)) * Module1.rnull(KtFlex1.TextMatrix(KtFlex1.Row, 4))
 
             ' Stock is checked on units, not packs; e.g. 3 packs of 12 = 36 against TUstock. Only
@@ -319,6 +328,9 @@ Partial Public Class BillEdit
             KtFlex1.Focus()
 
         End If
+        Exit Sub
+PackErr:
+        MsgBox(Err.Description)
     End Sub
 
     Private Sub BtnAddLess_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnAddLess.Click
