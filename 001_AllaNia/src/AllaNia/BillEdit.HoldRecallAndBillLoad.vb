@@ -174,8 +174,8 @@ Partial Public Class BillEdit
                         KtFlex1.TextMatrix(KtFlex1.Rows - 1, 9) = TransformN(rnull(node1.SelectSingleNode("TRD_TAX").InnerText), 12, m_IDecpos, True)
                         KtFlex1.TextMatrix(KtFlex1.Rows - 1, 10) = TransformN(rnull(node1.SelectSingleNode("TRD_TOT").InnerText), 12, m_IDecpos, True)
                         ' A line missing any of these elements makes InnerText throw. The Catch
-                        ' then ends the restore, keeping the lines already added and skipping
-                        ' Calc_Total.
+                        ' then ends the restore, keeping the lines already added, recalculating
+                        ' the totals and showing a message.
                         KtFlex1.TextMatrix(KtFlex1.Rows - 1, 11) = rnull(node1.SelectSingleNode("TRD_STID").InnerText)
                         KtFlex1.TextMatrix(KtFlex1.Rows - 1, 12) = rnull(node1.SelectSingleNode("TRD_INV").InnerText)
                         KtFlex1.TextMatrix(KtFlex1.Rows - 1, 13) = TransformN(rnull(node1.SelectSingleNode("TRD_DISAMT").InnerText), 12, m_IDecpos, True)
@@ -198,7 +198,8 @@ Partial Public Class BillEdit
                 Call Calc_Total()
                 TxtCrCode.Focus()
             Catch ex As Exception
-
+                Call Calc_Total()
+                MsgBox("The held bill could not be fully restored: " & ex.Message)
             End Try
         End If
     End Sub
