@@ -204,6 +204,7 @@ cloop:
     Private Sub DgStock_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles DgStock.KeyDown
         If e.KeyCode = Keys.F12 Then
             ' F12 takes st_id from the current stock row and closes the stock panel.
+            If DgStock.CurrentRow Is Nothing Then Exit Sub
             Stid = rnull(DgStock.Rows(DgStock.CurrentRow.Index).Cells("st_id").Value)
             FraStock.Visible = False
         End If
