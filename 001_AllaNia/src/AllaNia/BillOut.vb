@@ -63,7 +63,7 @@ Public Class BillOut
         If e.KeyCode = Keys.Enter Then
             ' Enter acts as Tab, except on a button or grid, so Enter still clicks the button or
             ' works inside the grid.
-            If TypeOf Me.ActiveControl Is Button Or TypeOf Me.ActiveControl Is DataGridView Then
+            If TypeOf Me.ActiveControl Is Button Or TypeOf Me.ActiveControl Is DataGridView Or TypeOf Me.ActiveControl Is GridControl Then
                 Exit Sub
             End If
             SendKeys.Send("{tab}")
@@ -235,6 +235,7 @@ Public Class BillOut
         GridView1.OptionsPrint.AutoWidth = True
         ' Each summary is added twice: once as a group footer under its own column, and once as a
         ' total in the grid footer.
+        GridView1.GroupSummary.Clear()
         Dim item As New GridGroupSummaryItem()
         item.FieldName = "Amount"
         item.SummaryType = DevExpress.Data.SummaryItemType.Sum
@@ -493,7 +494,7 @@ Public Class BillOut
         SaveFileDialog1.FileName = "DAYBOOK"
         If CmbExport.SelectedIndex = 0 Then
             SaveFileDialog1.DefaultExt = "xlsx"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             sPath = SaveFileDialog1.FileName
             If Schflg = True Then
                 SchView.ExportToXlsx(sPath)
@@ -504,7 +505,7 @@ Public Class BillOut
             End If
         ElseIf CmbExport.SelectedIndex = 1 Then
             SaveFileDialog1.DefaultExt = "xls"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             sPath = SaveFileDialog1.FileName
             If Schflg = True Then
                 SchView.ExportToXls(sPath)
@@ -515,7 +516,7 @@ Public Class BillOut
             End If
         ElseIf CmbExport.SelectedIndex = 2 Then
             SaveFileDialog1.DefaultExt = "PDF"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             sPath = SaveFileDialog1.FileName
             If Schflg = True Then
                 SchView.ExportToPdf(sPath)
@@ -526,7 +527,7 @@ Public Class BillOut
             End If
         ElseIf CmbExport.SelectedIndex = 3 Then
             SaveFileDialog1.DefaultExt = "Docx"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             sPath = SaveFileDialog1.FileName
             If Schflg = True Then
                 SchView.ExportToDocx(sPath)
@@ -537,7 +538,7 @@ Public Class BillOut
             End If
         ElseIf CmbExport.SelectedIndex = 4 Then
             SaveFileDialog1.DefaultExt = "HTML"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             sPath = SaveFileDialog1.FileName
             If Schflg = True Then
                 SchView.ExportToHtml(sPath)
@@ -548,7 +549,7 @@ Public Class BillOut
             End If
         ElseIf CmbExport.SelectedIndex = 5 Then
             SaveFileDialog1.DefaultExt = "CSV"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             sPath = SaveFileDialog1.FileName
             If Schflg = True Then
                 SchView.ExportToCsv(sPath)
@@ -559,7 +560,7 @@ Public Class BillOut
             End If
         ElseIf CmbExport.SelectedIndex = 6 Then
             SaveFileDialog1.DefaultExt = "RTF"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             sPath = SaveFileDialog1.FileName
             If Schflg = True Then
                 SchView.ExportToRtf(sPath)
@@ -570,7 +571,7 @@ Public Class BillOut
             End If
         ElseIf CmbExport.SelectedIndex = 7 Then
             SaveFileDialog1.DefaultExt = "MHT"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             sPath = SaveFileDialog1.FileName
             If Schflg = True Then
                 SchView.ExportToMht(sPath)
@@ -581,7 +582,7 @@ Public Class BillOut
             End If
         ElseIf CmbExport.SelectedIndex = 8 Then
             SaveFileDialog1.DefaultExt = "TXT"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             sPath = SaveFileDialog1.FileName
             If Schflg = True Then
                 SchView.ExportToText(sPath)
