@@ -93,8 +93,9 @@ Partial Public Class Billing
     End Sub
     Private Sub RecallJob()
 
-        ' Any failure, such as a missing file or a missing XML node, ends the load with no
-        ' message. Rows already added stay in the grid, and Calc_Total is skipped.
+        ' No file means the dialog was closed without Ok, and nothing is recalled. Any other
+        ' failure, such as a missing XML node, ends the load with a message. Rows already added
+        ' stay in the grid, and the totals are recalculated.
         Try
 
 
@@ -102,6 +103,7 @@ Partial Public Class Billing
             Dim Qty, Disc, advice, d, cess As Double
             ' The job and assembly buttons both call this after their dialog closes, so it reads
             ' whatever file is at this path at that moment.
+            If Not IO.File.Exists(System.Windows.Forms.Application.StartupPath & "\" & "HOLD" & "\" & "jobcall.xml") Then Exit Sub
             doc.Load(System.Windows.Forms.Application.StartupPath & "\" & "HOLD" & "\" & "jobcall.xml")
             Dim nodes As XmlNodeList = doc.DocumentElement.SelectNodes("/DocumentElement/Table")
 
@@ -174,6 +176,8 @@ Partial Public Class Billing
             Next
             Call Calc_Total()
         Catch ex As Exception
+            MsgBox(ex.Message)
+            Call Calc_Total()
         End Try
     End Sub
     Private Sub BtnJob_Click(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles BtnJob.Click
@@ -306,6 +310,7 @@ Partial Public Class Billing
         Ino = ""
 
         Ino = InputBox("Enter Indent No. ")
+        Try
 
         If 1 = 1 Then
 
@@ -396,6 +401,10 @@ Partial Public Class Billing
 
         Me.Enabled = True
         MsgBox("Over")
+        Catch ex As Exception
+            Me.Enabled = True
+            MsgBox(ex.Message)
+        End Try
 
         BtnIndent.Enabled = True
         KtFlex1.Focus()
