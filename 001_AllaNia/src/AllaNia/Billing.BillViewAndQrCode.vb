@@ -356,14 +356,18 @@ Partial Public Class Billing
         Qrimg = qrEncoder.Encode(Msg)
         objBMP = New System.Drawing.Bitmap(Qrimg)
         objBMP.Save(filepath)
+        objBMP.Dispose()
+        Qrimg.Dispose()
 
         PictureBox1.Load(filepath)
         ms = New MemoryStream
         PictureBox1.Refresh()
         PictureBox1.Image.Save(ms, System.Drawing.Imaging.ImageFormat.Png)
-        imagedata = ms.GetBuffer()
+        imagedata = ms.ToArray()
         System.Windows.Forms.Application.DoEvents()
+        Dim loadedImg As Image = PictureBox1.Image
         PictureBox1.Image = Nothing
+        If loadedImg IsNot Nothing Then loadedImg.Dispose()
         ' The PNG bytes are stored against the bill number. The temporary file is then deleted,
         ' and a failed delete is ignored.
         DbService1.ADDQRIMAGE(m_Constring, imagedata, qbillno)
