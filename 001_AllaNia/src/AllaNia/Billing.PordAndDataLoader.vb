@@ -133,6 +133,7 @@ SkipStk:
         ' m_DataLoadDt is cleared before the dialog opens so rows from an earlier import are not
         ' added again. Only item indexes 0, 2, 3, 4 and 5 are read. The Product column is ignored.
         DL.Dl_Cols = 6 : DL.Dl_flds = ArrCols : DL.Dl_Hdg = ArrCols : m_DataLoadDt.Clear() : DL.ShowDialog()
+        If m_DataLoadDt.Rows.Count = 0 Then Exit Sub
         Call ClearFlex()
         For Each drw As DataRow In m_DataLoadDt.Rows
             ' The imported code is resolved through GetBarcode. Rows whose code does not match an
@@ -174,7 +175,7 @@ SkipStk:
                     KtFlex1.TextMatrix(KtFlex1.Rows - 1, 16) = TransformN(ProData.CPM_NRT / IIf(Val(TxtCurrate.Text) = 0, 1, Val(TxtCurrate.Text)), 12, Decpos, True, "")
                 End If
                 Dim DT3 As New DataTable
-                TxtPc.Text = rnulls(drw.Item(0))
+                TxtPc.Text = mEcode
                 TUstock = 0
                 BilldataFn.GetStockshow(TxtPc.Text, 1, DT3, 0, Trim(txtBranch.Text))
                 For Each DR3 As DataRow In DT3.Rows
