@@ -194,6 +194,7 @@ Partial Public Class Billing
             gsi.FieldName = "Stock"
             gsi.SummaryType = DevExpress.Data.SummaryItemType.Sum
             gsi.ShowInGroupColumnFooter = GridBrstock.Columns("Stock")
+            GridBrstock.GroupSummary.Clear()
             GridBrstock.GroupSummary.Add(gsi)
             GridBrstock.Columns.ColumnByFieldName("Stock").SummaryItem.SummaryType = DevExpress.Data.SummaryItemType.Sum
             ' "{0:n}" uses the culture's default decimal places, unlike the Qty totals, which use
@@ -250,6 +251,8 @@ Partial Public Class Billing
 
         ' Loyalty lookup runs only when the customer loyalty setting is 1.
         If Sysc.CusLoylty = 1 Then
+            lblPoints.Text = ""
+            TxtMob.Tag = ""
             Csrdatafn.GetLoyaltyMas(Trim(TxtMob.Text), 1, Csrdata)
             If Csrdata.LmExist = True Then
                 ' Tag holds the loyalty code that the points queries filter on.
@@ -273,7 +276,7 @@ Partial Public Class Billing
                         ' logged-in date) are taken off the balance. Both sides use the yyyy/MM/dd
                         ' form, which SQL Server's convert style 111 produces. Example: a balance
                         ' of 500 with 120 earned today shows 380.
-                        Ds = Srv.fvGetAQUERY(m_Constring, "select sum(isnull(p_pointamt,0)) from POINTS WITH (NOLOCK) WHERE p_trn=1 and convert(char,p_dt,111)='" & Format(m_logedinDate, "yyyy/MM/dd") & "' and P_LMCOD='" & Replace(Trim(TxtMob.Tag), "'", "''") & "'", "SERVICE_USER", "QUERY_SERVICE_PASSWORD")
+                        Ds = Srv.fvGetAQUERY(m_Constring, "select sum(isnull(p_pointamt,0)) from POINTS WITH (NOLOCK) WHERE p_trn=1 and convert(char,p_dt,111)='" & Format(m_logedinDate, "yyyy'/'MM'/'dd") & "' and P_LMCOD='" & Replace(Trim(TxtMob.Tag), "'", "''") & "'", "SERVICE_USER", "QUERY_SERVICE_PASSWORD")
                         ' Today's earnings are subtracted from the figure just formatted into
                         ' lblPoints, not from the raw query result.
                         lblPoints.Text = Trim(TransformN((Val(lblPoints.Text) - rnull(Ds.Tables(0).Rows(0)(0))), 10, m_IDecpos, True, ""))
@@ -321,6 +324,7 @@ Partial Public Class Billing
         Fm.LblLimit.Text = Trim(TransformN(Cusdata.Adcrllimit, 12, Decpos, False, ""))
         Fm.Load_Details()
         Fm.ShowDialog()
+        Fm.Dispose()
     End Sub
 
 
