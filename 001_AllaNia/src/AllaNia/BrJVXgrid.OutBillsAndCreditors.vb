@@ -5,7 +5,7 @@ Partial Public Class BrJVXgrid
     ''' <summary>
     ''' Fills the outstanding grid for one voucher line. Previously adjusted bills for this voucher
     ''' and line come first, then outstanding bills are merged in by bill number and date. Any error
-    ''' is swallowed and leaves the grid partly filled.
+    ''' is shown in a message and leaves the grid partly filled.
     ''' </summary>
     Private Sub Get_OutBills(ByVal Slno As Integer, ByVal Code As String, ByVal Bc As String, ByVal Acid As Double, ByVal brid As Double)
         Dim Adamt As Double
@@ -70,9 +70,9 @@ Ds:
 
             Dim dsfld As New DataColumn("Select")
             dsfld.DataType = System.Type.GetType("System.Boolean")
+            dsfld.DefaultValue = False
             RtcOUtdt.Columns.Add(dsfld)
             DgvOut.DataSource = RtcOUtdt
-            dsfld.DefaultValue = False
 
             ' Sorting is turned off so row order stays as loaded.
             For i = 0 To DgvOut.ColumnCount - 1
@@ -129,7 +129,7 @@ Ds:
             SendKeys.Send("{Tab}")
 
         Catch
-
+            MessageBox.Show(Err.Description)
         End Try
     End Sub
     ''' <summary>
