@@ -143,6 +143,7 @@ NextBill:
                 Calc_Coltotal()
                 ColGrid.Focus()
             Catch ex2 As Exception
+                MessageBox.Show(ex2.Message)
             End Try
         Catch ex1 As Exception
         End Try
@@ -240,7 +241,7 @@ NextBill:
             ' Space toggles a row: a selected row is cleared, and an unselected one takes its full
             ' bill amount.
             If e.KeyCode = Keys.Space Then
-                If ColGrid.CurrentCell.ColumnIndex = 8 Then
+                If ColGrid.CurrentCell.ColumnIndex = 12 Then
                     If ColGrid.Rows(ColGrid.CurrentCell.RowIndex).Cells("Sel").Value = True Then
                         ColGrid.Rows(ColGrid.CurrentCell.RowIndex).Cells("Adjamt").Value = 0
                     Else
@@ -347,7 +348,7 @@ NextBill:
                 ' Only rows with a non-zero adjusted amount plus discount are stored.
                 If rnull(Drow.Cells("adjamt").Value) + rnull(Drow.Cells("disamt").Value) <> 0 Then
                     Try
-                        RctDataFn.AddMHashcol("MJ", Val(Txtvou.Text), CType(ComputerName(), String), slno, Rnulls(Drow.Cells("billno").Value), CType(Drow.Cells("billdt").Value, Date), rnull(Drow.Cells("adjamt").Value), rnull(Drow.Cells("disamt").Value), 0, 0, Code, Rnulls(Drow.Cells("bc").Value), rnull(Drow.Cells("acid").Value), rnull(Drow.Cells("brid").Value), Rnulls(Drow.Cells("avtyp").Value), rnull(Drow.Cells("avno").Value), CInt(rnull(Drow.Cells("asn").Value)), av, DbService1)
+                        RctDataFn.AddMHashcol("MJ", Val(Txtvou.Text), CType(ComputerName(), String), slno, Rnulls(Drow.Cells("billno").Value), Date.ParseExact(CStr(Drow.Cells("billdt").Value), "dd/MM/yyyy", System.Globalization.CultureInfo.CurrentCulture), rnull(Drow.Cells("adjamt").Value), rnull(Drow.Cells("disamt").Value), 0, 0, Code, Rnulls(Drow.Cells("bc").Value), rnull(Drow.Cells("acid").Value), rnull(Drow.Cells("brid").Value), Rnulls(Drow.Cells("avtyp").Value), rnull(Drow.Cells("avno").Value), CInt(rnull(Drow.Cells("asn").Value)), av, DbService1)
                     Catch ex2 As Exception
                         ' A failing row is reported, and the loop goes on with the next one.
                         MessageBox.Show(Err.Description)
@@ -356,6 +357,8 @@ NextBill:
             Next
             ColGrid.Tag = ""
         Catch ex1 As Exception
+            ColGrid.Tag = ""
+            MessageBox.Show(ex1.Message)
             Exit Sub
         End Try
         Exit Sub
