@@ -108,7 +108,7 @@ JmpColGrd:
                 Exit Sub
 
             Catch ex As Exception
-
+                MsgBox(ex.Message, MsgBoxStyle.Exclamation)
             End Try
 
         Catch ex As Exception
