@@ -57,7 +57,7 @@ Partial Public Class BrJVXgrid
             Else
 
                 SpDt.Rows.Add(
-                                    {SpDt.Rows.Count - 1,
+                                    {SpDt.Rows.Count + 1,
                                      jcode,
                                      jname,
                                      RnullS(Dr.Cells("bc").Value),
@@ -108,7 +108,7 @@ Partial Public Class BrJVXgrid
 
     Private Sub DgvOut_CellValueChanged(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DgvOut.CellValueChanged
         Try
-            If e.ColumnIndex = 6 Then
+            If e.ColumnIndex = 12 Then
                 If Trim(RnullS(DgvOut.Rows(e.RowIndex).Cells("Select").Value)) = "True" Then
                     ' Ticking a bill proposes its full amount for adjustment; unticking also
                     ' clears the discount.
