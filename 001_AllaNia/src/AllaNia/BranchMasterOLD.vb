@@ -95,6 +95,7 @@ Public Class BranchMasterOLD
         BrdataFn.GetBrmas(Trim(TxtCode.Text), Brdata, DbService1)
         If Brdata.BrExists = False Then
             Editing = False
+            ClearAll()
         Else
             Editing = True
             scatter()
