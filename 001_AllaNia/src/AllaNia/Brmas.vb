@@ -14,49 +14,49 @@ Public Class Brmas
     Dim brdata As New ClassBranch
     Dim brdatafn As New ClassBranchFn
     Private Sub txtcashbill_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txttfrGrn.KeyPress
-        ' Only digits and '.' get through; every other key press is swallowed. The same rule is
+        ' Only digits, '.' and backspace get through; every other key press is swallowed. The same rule is
         ' repeated for each numbering-series box below.
-        e.Handled = Not ((Char.IsDigit(e.KeyChar)) Or (e.KeyChar = "."))
+        e.Handled = Not ((Char.IsDigit(e.KeyChar)) Or (e.KeyChar = ".") Or (e.KeyChar = ControlChars.Back))
 
     End Sub
     Private Sub TextBox3_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtcredtbill.KeyPress
-        e.Handled = Not ((Char.IsDigit(e.KeyChar)) Or (e.KeyChar = "."))
+        e.Handled = Not ((Char.IsDigit(e.KeyChar)) Or (e.KeyChar = ".") Or (e.KeyChar = ControlChars.Back))
 
     End Sub
     Private Sub txtperforma_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtperf.KeyPress
-        e.Handled = Not ((Char.IsDigit(e.KeyChar)) Or (e.KeyChar = "."))
+        e.Handled = Not ((Char.IsDigit(e.KeyChar)) Or (e.KeyChar = ".") Or (e.KeyChar = ControlChars.Back))
 
     End Sub
     Private Sub TextBox4_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtinvbill.KeyPress
-        e.Handled = Not ((Char.IsDigit(e.KeyChar)) Or (e.KeyChar = "."))
+        e.Handled = Not ((Char.IsDigit(e.KeyChar)) Or (e.KeyChar = ".") Or (e.KeyChar = ControlChars.Back))
 
     End Sub
     Private Sub txtcombill_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txttfrbill.KeyPress
-        e.Handled = Not ((Char.IsDigit(e.KeyChar)) Or (e.KeyChar = "."))
+        e.Handled = Not ((Char.IsDigit(e.KeyChar)) Or (e.KeyChar = ".") Or (e.KeyChar = ControlChars.Back))
 
     End Sub
     Private Sub TextBox1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtgrv.KeyPress
-        e.Handled = Not ((Char.IsDigit(e.KeyChar)) Or (e.KeyChar = "."))
+        e.Handled = Not ((Char.IsDigit(e.KeyChar)) Or (e.KeyChar = ".") Or (e.KeyChar = ControlChars.Back))
 
     End Sub
     Private Sub TextBox2_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtdebt.KeyPress
-        e.Handled = Not ((Char.IsDigit(e.KeyChar)) Or (e.KeyChar = "."))
+        e.Handled = Not ((Char.IsDigit(e.KeyChar)) Or (e.KeyChar = ".") Or (e.KeyChar = ControlChars.Back))
 
     End Sub
     Private Sub TextBox5_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtcredit.KeyPress
-        e.Handled = Not ((Char.IsDigit(e.KeyChar)) Or (e.KeyChar = "."))
+        e.Handled = Not ((Char.IsDigit(e.KeyChar)) Or (e.KeyChar = ".") Or (e.KeyChar = ControlChars.Back))
 
     End Sub
     Private Sub TextBox6_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtSretNo.KeyPress
-        e.Handled = Not ((Char.IsDigit(e.KeyChar)) Or (e.KeyChar = "."))
+        e.Handled = Not ((Char.IsDigit(e.KeyChar)) Or (e.KeyChar = ".") Or (e.KeyChar = ControlChars.Back))
 
     End Sub
     Private Sub TextBox7_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtadj.KeyPress
-        e.Handled = Not ((Char.IsDigit(e.KeyChar)) Or (e.KeyChar = "."))
+        e.Handled = Not ((Char.IsDigit(e.KeyChar)) Or (e.KeyChar = ".") Or (e.KeyChar = ControlChars.Back))
 
     End Sub
     Private Sub TextBox8_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtprv.KeyPress
-        e.Handled = Not ((Char.IsDigit(e.KeyChar)) Or (e.KeyChar = "."))
+        e.Handled = Not ((Char.IsDigit(e.KeyChar)) Or (e.KeyChar = ".") Or (e.KeyChar = ControlChars.Back))
     End Sub
     ''' <summary>
     ''' Focus() also raises txtcode GotFocus, which clears the form again.
@@ -106,6 +106,10 @@ Public Class Brmas
         CmbAutoDate.SelectedIndex = 0
         Cmbcashier.SelectedIndex = 0
         ChkStore.Checked = False
+        ChkBillPrint.Checked = False
+        CmbPaytype.SelectedIndex = 0
+        dtprundate.Value = Date.Today
+        dtpclsdate.Value = Date.Today
     End Sub
     ''' <summary>
     ''' Every return to the code box wipes the form, so a loaded record is dropped once focus goes
@@ -124,6 +128,8 @@ Public Class Brmas
         ' SetData returns False on a blank name, and then nothing is inserted.
         If SetData() Then
             brdatafn.InsertdataXml(brdata)
+        Else
+            Exit Sub
         End If
         txtcode.Text = ""
         ClearAll()
@@ -409,6 +415,7 @@ Public Class Brmas
         Else
             ' An unknown business unit keeps focus in the box when the user leaves it. Direct
             ' calls pass Nothing and are never cancelled.
+            LblBunit.Text = ""
             If e IsNot Nothing Then e.Cancel = True
         End If
     End Sub
