@@ -102,7 +102,7 @@ Public Class ClassSalesmanwiseDetailsfn
 
     End Sub
     ''' <summary>
-    ''' Any failure here is caught without a message, so Dttbl keeps whatever value the caller
+    ''' Any failure here is caught and its message shown, so Dttbl keeps whatever value the caller
     ''' passed in.
     ''' </summary>
     Public Sub GetSalesmanWiseDetails(ByVal Dtf As Date, ByVal DtT As Date, ByVal Opt As String, ByVal Replist As String, ByVal List As String, ByVal BrCode As String, ByRef Dttbl As DataTable)
@@ -116,6 +116,7 @@ Public Class ClassSalesmanwiseDetailsfn
             Dttbl = MyDs.Tables(0)
 
         Catch ex As Exception
+            MessageBox.Show(ex.Message + System.Environment.NewLine)
 
         End Try
 
