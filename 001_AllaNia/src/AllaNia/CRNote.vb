@@ -96,6 +96,7 @@ Public Class CRNote
             LblCabank.Tag = Acdata.AcUntyp
 
         Catch
+            e.Cancel = True
         End Try
     End Sub
 
@@ -177,7 +178,7 @@ Public Class CRNote
 
 
         Catch ex As Exception
-            MsgBox(Err.Description)
+            Throw
         End Try
     End Sub
 
@@ -657,6 +658,7 @@ Nextrec:
             ' filled only when editing.
             Call scatter()
         Catch
+            e.Cancel = True
         End Try
     End Sub
 
@@ -1025,7 +1027,7 @@ Nextrec:
     End Sub
 
     Private Sub ColGrid_CellMouseClick(sender As Object, e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles ColGrid.CellMouseClick
-        If e.ColumnIndex = 8 Then
+        If e.ColumnIndex = 8 AndAlso e.RowIndex >= 0 Then
             ' Clicking Sel toggles between adjusting the full bill amount and adjusting nothing.
             If ColGrid.Rows(e.RowIndex).Cells("Sel").Value = True Then
                 ColGrid.Rows(e.RowIndex).Cells("Adjamt").Value = 0
@@ -1174,6 +1176,8 @@ Nextrec:
             Next
             ColGrid.Tag = ""
         Catch
+            ColGrid.Tag = ""
+            MessageBox.Show(Err.Description)
         End Try
     End Sub
 
