@@ -189,6 +189,7 @@ Public Class CancelledReport
                 ' With m_IDecpos = 2 this gives "{0:n2}". The group and total summaries use the
                 ' same decimals as the cells.
                 summary1.DisplayFormat = "{0:n" & m_IDecpos.ToString & "}"
+                GridView1.GroupSummary.Clear()
                 GridView1.GroupSummary.Add(summary1)
                 GridView1.Columns.ColumnByFieldName("Amount").SummaryItem.SummaryType = DevExpress.Data.SummaryItemType.Sum
                 GridView1.Columns.ColumnByFieldName("Amount").SummaryItem.DisplayFormat = "{0:n" & m_IDecpos.ToString & "}"
@@ -346,10 +347,10 @@ Public Class CancelledReport
         If Not e.IsForGroupRow Then
 
             ' GrpString holds one "|Name-GroupIndex" entry per grouped column. Non-group cells
-            ' strip their column's "|Name-" text.
+            ' strip their column's whole "|Name-GroupIndex" entry.
             Grpstr = "|" & Replace(e.Column.Name, "col", "") & "-"
 
-            Me.GrpString = Replace(GrpString, Grpstr, "")
+            Me.GrpString = System.Text.RegularExpressions.Regex.Replace(GrpString, System.Text.RegularExpressions.Regex.Escape(Grpstr) & "\d+", "")
         End If
 
 
