@@ -43,6 +43,7 @@ Public Class CashRctMST
     Dim Spdt As New DataTable
     Dim Editing As Boolean
     Dim Currow As Integer
+    Dim Saved As Boolean
 
     ''' <summary>
     ''' The cursor offset from the form's corner is kept so the window moves with the cursor without
@@ -117,7 +118,7 @@ Public Class CashRctMST
         Dim nGstVal As Double = 0, nGstAmt As Double = 0, nTotbilldis As Double, nTotsuppdis As Double
         Dim I As Integer, nTotqty As Double, nTotamt As Double = 0
 
-        For I = 0 To GridView1.DataRowCount
+        For I = 0 To GridView1.DataRowCount - 1
             GridView1.SetRowCellValue(I, "Slno", I + 1)
             If rnull(GridView1.GetRowCellValue(I, "AdjAmt")) = 0 Then GoTo NextRow
             If rnull(GridView1.GetRowCellValue(I, "AdjAmt")) > rnull(GridView1.GetRowCellValue(I, "Balance")) Then GridView1.SetRowCellValue(I, "AdjAmt", rnull(GridView1.GetRowCellValue(I, "Balance")))
@@ -442,7 +443,7 @@ Nextrow:
         Dim View As DevExpress.XtraGrid.Views.Grid.GridView = TryCast(sender, DevExpress.XtraGrid.Views.Grid.GridView)
         If View IsNot Nothing Then
             Dim Editor As DevExpress.XtraEditors.BaseEdit = View.ActiveEditor
-            If Editor IsNot Nothing Then AddHandler Editor.KeyDown, AddressOf Editor_KeyDown
+            If Editor IsNot Nothing Then RemoveHandler Editor.KeyDown, AddressOf Editor_KeyDown : AddHandler Editor.KeyDown, AddressOf Editor_KeyDown
         End If
     End Sub
 
@@ -543,8 +544,8 @@ Nextrow:
         NumUpdown.Value = Val(Txtvouno.Tag)
 
         ClearFlex()
-        ' This overrides the m_RvRight assignment above, so Save is enabled after every clear.
-        BtnSave.Enabled = True
+        ' Save follows the user's receipt right after every clear.
+        BtnSave.Enabled = m_RvRight
         TxtCustCode.Text = ""
         LblCustName.Text = ""
         TxtRc.Text = ""
@@ -662,6 +663,9 @@ Nextrow:
         Rctdatafn.GetCASHRCT(Val(Txtvouno.Text), Trim(TxtBc.Text), Rctdata)
         If Not Rctdata.CR_EXIST Then
             Editing = False : e.Cancel = True
+            ClearFlex()
+            TxtCustCode.Text = "" : LblCustName.Text = "" : TxtRc.Text = "" : LblRc.Text = ""
+            TxtAmt.Text = "" : TxtCheno.Text = "" : TxtCheno.Tag = ""
         Else
             Editing = True
             If m_Editvoucher = 0 Then
@@ -757,7 +761,7 @@ Nextrow:
                             ' Balance and AdjAmt are co_amt less co_ldis, and Discount keeps
                             ' co_ldis. For example, co_amt 500 and co_ldis 20 give 480, 480 and
                             ' 20.
-                            Spdt.Rows.Add(Rcnt, RnullS(Myrow.Item("co_bno")), Format((Myrow.Item("co_bdt")), "dd/MM/yyyy"), rnull(Myrow.Item("co_amt")), rnull(Myrow.Item("co_amt")) - rnull(Myrow.Item("co_ldis")), 0, 0, DateDiff(DateInterval.Day, CDate(Myrow.Item("co_bdt")), DtpDate.Value), rnull(Myrow.Item("co_amt")) - rnull(Myrow.Item("co_ldis")), rnull(Myrow.Item("co_ldis")), 0, RnullS(Myrow.Item("co_bno")), True)
+                            Spdt.Rows.Add(Rcnt, RnullS(Myrow.Item("co_bno")), CDate(Myrow.Item("co_bdt")), rnull(Myrow.Item("co_amt")), rnull(Myrow.Item("co_amt")) - rnull(Myrow.Item("co_ldis")), 0, 0, DateDiff(DateInterval.Day, CDate(Myrow.Item("co_bdt")), DtpDate.Value), rnull(Myrow.Item("co_amt")) - rnull(Myrow.Item("co_ldis")), rnull(Myrow.Item("co_ldis")), 0, RnullS(Myrow.Item("co_bno")), True)
                         End If
                     Next
                 End If
@@ -793,7 +797,7 @@ Nextbill:
                 Next
                 Gridview()
             Catch
-
+                MsgBox(Err().Description)
             End Try
 
         Catch ex As Exception
@@ -815,18 +819,20 @@ Nextbill:
         BtnSave.Enabled = False
 
         Call SaveData()
+        If Not Saved Then BtnSave.Enabled = True : Exit Sub
 
-        ' SaveData swallows exceptions, so the form is cleared whether or not the service call
-        ' succeeded.
+        ' The form is cleared only once the service call has succeeded.
         Call ClearAll()
         BtnSave.Enabled = True
         Txtvouno.Focus()
     End Sub
     Private Sub SaveData()
+        Saved = False
         Try
             ' The mode passed is 0 for a new receipt and 1 when an existing voucher was loaded.
-            If Setdata() Then Rctdatafn.Addcashrct(Rctdata, Val(Txtvouno.Text), IIf(Editing = False, 0, 1), Trim(TxtBc.Text))
+            If Setdata() Then Rctdatafn.Addcashrct(Rctdata, Val(Txtvouno.Text), IIf(Editing = False, 0, 1), Trim(TxtBc.Text)) : Saved = True
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
     Private Sub TxtCustCode_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles TxtCustCode.KeyDown
@@ -904,7 +910,13 @@ Nextbill:
     Private Sub BtnPrint_Click(sender As Object, e As EventArgs) Handles BtnPrint.Click
         Try
             If Editing = False And Val(TxtAmt.Text) = 0 Then Txtvouno.Focus() : Exit Sub
-            If BtnSave.Enabled Then Call SaveData()
+            If BtnSave.Enabled Then
+                Call Calc_Total()
+                If Trim(TxtCustCode.Text) = "" Then MessageBox.Show("Party code not entered") : TxtCustCode.Focus() : Exit Sub
+                If rnull(GridView1.Columns("AdjAmt").SummaryItem.SummaryValue) > Val(TxtAmt.Text) Then MsgBox("Adjusted value is more than collection Amount") : Exit Sub
+                Call SaveData()
+                If Not Saved Then Exit Sub
+            End If
 
             Dim rptvoucher As New Rpt_Viewer
             Dim rgds As New CrystalDecisions.CrystalReports.Engine.ReportDocument
