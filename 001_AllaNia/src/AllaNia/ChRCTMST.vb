@@ -446,6 +446,7 @@ L0:
         If view IsNot Nothing Then
             Dim editor As DevExpress.XtraEditors.BaseEdit = view.ActiveEditor
             If editor IsNot Nothing Then
+                RemoveHandler editor.KeyDown, AddressOf Editor_KeyDown
                 AddHandler editor.KeyDown, AddressOf Editor_KeyDown
             End If
         End If
@@ -551,7 +552,7 @@ L0:
         ClearFlex()
 
 
-        BtnSave.Enabled = True
+        BtnSave.Enabled = m_RvRight
         TxtCustCode.Text = ""
         LblCustName.Text = ""
         TxtRc.Text = ""
@@ -784,7 +785,7 @@ L0:
                             BCnt += 1
                             ' Days counts calendar days from the bill date to the voucher date. A
                             ' bill dated 1 March on a voucher dated 31 March shows 30.
-                            Spdt.Rows.Add(BCnt, RnullS(dr.Item("co_bno")), Format(dr.Item("co_bdt"), "dd/MM/yyyy"), rnull(dr.Item("co_amt")), rnull(dr.Item("co_amt")) - rnull(dr.Item("co_ldis")), 0, 0, DateDiff(DateInterval.Day, dr.Item("co_bdt"), DtpDate.Value), rnull(dr.Item("co_amt")) - rnull(dr.Item("co_ldis")), rnull(dr.Item("co_ldis")), 0, RnullS(dr.Item("co_bno")), True)
+                            Spdt.Rows.Add(BCnt, RnullS(dr.Item("co_bno")), dr.Item("co_bdt"), rnull(dr.Item("co_amt")), rnull(dr.Item("co_amt")) - rnull(dr.Item("co_ldis")), 0, 0, DateDiff(DateInterval.Day, dr.Item("co_bdt"), DtpDate.Value), rnull(dr.Item("co_amt")) - rnull(dr.Item("co_ldis")), rnull(dr.Item("co_ldis")), 0, RnullS(dr.Item("co_bno")), True)
                         End If
                     Next
                 End If
@@ -822,6 +823,7 @@ Nextrec:
                 Next
                 Call Gridview()
             Catch
+                MsgBox(Err.Description)
             End Try
         Catch ex As Exception
         End Try
@@ -871,9 +873,15 @@ Nextrec:
             MsgBox("Adjusted value is more than collection Amount")
         Else
             BtnSave.Enabled = False
-            ' SaveData returns nothing and swallows exceptions, so ClearAll runs and the form
-            ' resets whether or not Addchrct succeeded.
-            Call SaveData()
+            ' SaveData passes on any exception from Addchrct, so ClearAll runs and the form
+            ' resets only when the save did not fail.
+            Try
+                Call SaveData()
+            Catch ex As Exception
+                MsgBox(ex.Message)
+                BtnSave.Enabled = True
+                Exit Sub
+            End Try
             Call ClearAll()
             BtnSave.Enabled = True
             Txtvouno.Focus()
@@ -887,6 +895,7 @@ Nextrec:
             End If
 
         Catch ex As Exception
+            Throw
         End Try
 
     End Sub
@@ -911,7 +920,7 @@ Nextrec:
             ' voucher keeps its saved rep.
             If Editing = False Then
                 TxtRc.Text = Cusdata.Adrc
-                Call TxtRc_Validating(Me, Nothing)
+                Call TxtRc_Validating(Me, New System.ComponentModel.CancelEventArgs)
             End If
             ' Bills are reloaded on every successful validation, and ClearFlex discards any
             ' allocations already typed in the grid.
