@@ -118,7 +118,7 @@ Public Class ChequeRtn
             ' H_RVSNO come from the Tags filled when a grid row is taken with Enter. If no row was
             ' taken, they hold whatever ClearAll reset them to.
             Call ObjDt.Rows.Add(Format(DtpDate.Value, "yyyy-MM-dd"), Trim(TxtCaBank.Text), Trim(TxtBc.Text), Trim(TxtCustCode.Text),
-                               Trim(TxtRc.Text), Trim(TxtCheno.Text), Format(DtpDate.Value, "yyyy-MM-dd"), Val(TxtAmt.Text), Trim(LblRc.Text),
+                               Trim(TxtRc.Text), Trim(TxtCheno.Text), Format(DtpChdt.Value, "yyyy-MM-dd"), Val(TxtAmt.Text), Trim(LblRc.Text),
                                 Val(TxtBc.Text), Val(TxtChqvn.Text), Trim(Txtchquetyp.Text), Trim(TxtChqvn.Tag), Val(Txtchquetyp.Tag))
             ' DataTable.WriteXml throws when TableName is empty, so the name is set before
             ' serializing.
@@ -254,6 +254,7 @@ Public Class ChequeRtn
             If tb IsNot Nothing Then
                 ' This attaches Editor_KeyDown to each in-place editor as it opens, so F3 and F4
                 ' pressed inside a cell reach the grid's key handling.
+                RemoveHandler tb.KeyDown, AddressOf Me.Editor_KeyDown
                 AddHandler tb.KeyDown, AddressOf Me.Editor_KeyDown
             End If
         End If
@@ -336,7 +337,7 @@ Public Class ChequeRtn
         Txtvouno.Tag = rnull(Vno.Tables(0).Rows(0).Item("vn")) + 1
         ClearFlex()
         ''''''''''reset''''''''''
-        BtnSave.Enabled = True
+        BtnSave.Enabled = m_RvRight
         TxtCustCode.Text = ""
         LblCustName.Text = ""
         TxtRc.Text = ""
@@ -454,7 +455,7 @@ Public Class ChequeRtn
         Call Rctdatafn.GetCHRTN(Val(Txtvouno.Text), Trim(TxtBc.Text), Rctdata)
         If Rctdata.CR_EXIST = False Then
             Editing = False
-            e.Cancel = True
+            If Val(Txtvouno.Text) <> Val(Txtvouno.Tag) Then e.Cancel = True
             Exit Sub
         Else
             Editing = True
@@ -553,7 +554,7 @@ Public Class ChequeRtn
                     ' Values must follow Spdt's column order from ClearFlex: le_rn to ChequeNo,
                     ' le_chdt to ChequeDate, le_vn to VouNo, le_vtyp to Type, le_dt to VouDt and
                     ' le_sn to VouSn. sno numbers the rows from 1.
-                    Spdt.Rows.Add(sno, RnullS(dr("le_rn")), Format(dr("le_chdt"), "dd/MM/yyyy"), rnull(dr("le_amt")), rnull(dr("le_vn")), RnullS(dr("le_vtyp")), dr("le_dt"), rnull(dr("le_sn")))
+                    Spdt.Rows.Add(sno, RnullS(dr("le_rn")), dr("le_chdt"), rnull(dr("le_amt")), rnull(dr("le_vn")), RnullS(dr("le_vtyp")), dr("le_dt"), rnull(dr("le_sn")))
                 Next
                 Srv.Url = m_URL
 
@@ -596,26 +597,27 @@ Public Class ChequeRtn
             Exit Sub
         End If
         BtnSave.Enabled = False
-        Call SaveData()
-        ' The form is cleared whether or not the save went through, since SaveData returns
-        ' nothing.
+        ' The form is cleared only when the save went through.
+        If Not SaveData() Then BtnSave.Enabled = True : Exit Sub
         Call ClearAll()
         BtnSave.Enabled = True
         ' Focusing Txtvouno fires its GotFocus handler, which runs ClearAll again and loads any
         ' pending m_Gvouno.
         Txtvouno.Focus()
     End Sub
-    Private Sub SaveData()
+    Private Function SaveData() As Boolean
 
         Try
             If Setdata() = True Then
                 ' Passes 1 when Txtvouno_Validating matched an existing return, otherwise 0.
                 Call Rctdatafn.AddChRtn(Rctdata, Val(Txtvouno.Text), IIf(Editing = True, 1, 0), Trim(TxtBc.Text))
+                Return True
             End If
         Catch ex As Exception
-            Exit Sub
+            MsgBox(ex.Message)
         End Try
-    End Sub
+        Return False
+    End Function
     Private Sub TxtCustCode_KeyDown(sender As Object, e As KeyEventArgs) Handles TxtCustCode.KeyDown
         If e.KeyCode = Keys.F3 Then
             m_SrchAcmas(TxtCustCode, "")
