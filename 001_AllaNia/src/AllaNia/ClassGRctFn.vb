@@ -108,6 +108,7 @@ Public Class ClassGRctFn
     Public Function GetOpVouno() As Double
         Dim Vou As Integer
         ' The result passes through an Integer, so the Double returned is always a whole number.
+        Srv.Url = m_URL
         Vou = Srv.fDGetTOpVou(m_Constring, "YOUR_CLIENT_NAME", "YOUR_SERVICE_PASSWORD")
         Return Vou
     End Function
