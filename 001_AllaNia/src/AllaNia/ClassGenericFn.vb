@@ -70,8 +70,8 @@ Public Class ClassGenericFn
         Return Results
     End Function
     ''' <summary>
-    ''' Cucod is passed ByRef but never changed. After an exception, gendata keeps its earlier
-    ''' values, including cge_exist.
+    ''' Cucod is passed ByRef but never changed. After an exception, cge_exist is set to False;
+    ''' the other fields of gendata keep their earlier values.
     ''' </summary>
     Sub GetGenMas(ByRef Cucod As String, ByVal gendata As ClassGeneric)
         Dim ds As New DataSet
@@ -91,6 +91,7 @@ Public Class ClassGenericFn
                 gendata.cge_exist = False
             End If
         Catch ex As Exception
+            gendata.cge_exist = False
             MessageBox.Show(ex.Message + Environment.NewLine)
         End Try
     End Sub
