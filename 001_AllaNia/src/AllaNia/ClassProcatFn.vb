@@ -138,7 +138,7 @@ Public Class ClassProcatFn
                 proddata.cCAT_exist = False
             End If
         Catch ex As Exception
-
+            proddata.cCAT_exist = False
             MessageBox.Show(ex.Message + Environment.NewLine)
 
         End Try
