@@ -29,6 +29,7 @@ Public Class ClassProductFn
     Public Sub GetBarcodesall(ByVal Code As String, ByRef Dt As DataTable)
         Dim DS As New DataSet
         Try
+            Srv.Url = m_URL
             DS = Srv.fvGetBarcodesall(m_Constring, Code)
             Dt = DS.Tables(0)
         Catch ex As Exception
