@@ -390,6 +390,10 @@ Public Class ClassStockEntryFn
             Udt = upds.Tables(0)
 
         Catch ex As Exception
+            Rctdata.TrhExists = False
+            Rctdata.UpdFlg = ""
+            Dt.Clear()
+            Udt.Clear()
             MessageBox.Show(ex.Message + Environment.NewLine)
         End Try
 
