@@ -53,6 +53,7 @@ Public Class ClasssetmasFn
 
         ' Reset first so a caller can tell "no settings row" from "row loaded".
         SYdata.Exists = False
+        If DS Is Nothing OrElse DS.Tables.Count = 0 Then Exit Sub
         ' Only row 0 is read; any further rows are ignored.
         If DS.Tables(0).Rows.Count > 0 Then
             SYdata.Exists = True
