@@ -59,28 +59,35 @@ Public Class Closingentrycreation
         If Trim(m_Sysc.ClCode) = "" Then MsgBox("Closing Stock code not given in Settings") : Exit Sub
         If Trim(m_Sysc.PnlCode) = "" Then MsgBox("P & L code not given in Settings") : Exit Sub
 
+        Dim serviceReturn As String
         SplashScreenManager.ShowDefaultWaitForm("Closing Entry Creation", "Please wait..")
+        Try
 
-        DbService1.Url = m_URL
-        ' Closing stock values are posted only when ClstkCal is 1, and always before
-        ' Closingcreation runs.
-        If m_Sysc.ClstkCal = 1 Then
-            ds = New DataSet
-            dt = New DataTable
-            sw = New StringWriter
+            DbService1.Url = m_URL
+            ' Closing stock values are posted only when ClstkCal is 1, and always before
+            ' Closingcreation runs.
+            If m_Sysc.ClstkCal = 1 Then
+                ds = New DataSet
+                dt = New DataTable
+                sw = New StringWriter
 
-            ' Stock is read using m_InvConstring but written using m_Constring, so the two
-            ' connection strings can point to different databases.
-            ds = DbService1.fvGetSTOCKPOSTALLBRANCHES(m_InvConstring, Format(MskDtt.Value, "yyyy-MM-dd"))
-            dt = ds.Tables(0)
-            ' WriteXml names each row element after TableName, so this makes the rows "Table"
-            ' whatever the service called the table.
-            dt.TableName = "Table"
-            dt.WriteXml(sw)
-            DbService1.fbAdd_CLVALall(sw.ToString, Format(MskDtt.Value, "yyyy-MM-dd"), m_Constring)
-        End If
-        ' This call formats the date with slashes, while the stock calls above use dashes.
-        Dim serviceReturn As String = DbService1.Closingcreation(m_Constring, Format(MskDtt.Value, "yyyy/MM/dd"), "SERVICE_USER", "SERVICE_PASSWORD")
+                ' Stock is read using m_InvConstring but written using m_Constring, so the two
+                ' connection strings can point to different databases.
+                ds = DbService1.fvGetSTOCKPOSTALLBRANCHES(m_InvConstring, Format(MskDtt.Value, "yyyy-MM-dd"))
+                dt = ds.Tables(0)
+                ' WriteXml names each row element after TableName, so this makes the rows "Table"
+                ' whatever the service called the table.
+                dt.TableName = "Table"
+                dt.WriteXml(sw)
+                DbService1.fbAdd_CLVALall(sw.ToString, Format(MskDtt.Value, "yyyy-MM-dd"), m_Constring)
+            End If
+            ' This call formats the date with slashes, while the stock calls above use dashes.
+            serviceReturn = DbService1.Closingcreation(m_Constring, Format(MskDtt.Value, "yyyy/MM/dd"), "SERVICE_USER", "SERVICE_PASSWORD")
+        Catch ex As Exception
+            SplashScreenManager.CloseDefaultWaitForm()
+            MsgBox(ex.Message)
+            Exit Sub
+        End Try
 
         SplashScreenManager.CloseDefaultWaitForm()
 
