@@ -134,6 +134,7 @@ Partial Public Class ContraXgrid
                 End If
             End If
         Catch
+            If e IsNot Nothing Then e.Cancel = True
         End Try
     End Sub
 
@@ -195,6 +196,8 @@ Partial Public Class ContraXgrid
             Call ClearAll()
             Txtvou.Focus()
         Catch
+            MsgBox(Err.Description)
+            CmdSave.Enabled = m_ContraRight
         End Try
     End Sub
 
@@ -279,9 +282,8 @@ Partial Public Class ContraXgrid
             RctDataFn.AddCONTRAVou(RctData, RctData.Det, DbService1)
 
         Catch
-            ' Errors are shown here and not passed on, so the caller carries on after a failed
-            ' save.
-            MsgBox(Err.Description)
+            ' Errors are passed on, so the caller shows them and stops after a failed save.
+            Throw
         End Try
     End Sub
 End Class
