@@ -21,7 +21,7 @@ Partial Public Class ContraXgrid
                 If rnull(Dr.Cells("adjamt").Value) + rnull(Dr.Cells("disamt").Value) <> 0 Then
                     ' A failure on one row shows a message and the loop moves on to the next row.
                     Try
-                        RctDataFn.AddMHashcol("M1", Val(Txtvou.Text), CStr(ComputerName()), slno, RnullS(Dr.Cells("billno").Value), CDate(Dr.Cells("billdt").Value), rnull(Dr.Cells("adjamt").Value), rnull(Dr.Cells("disamt").Value), 0, 0, Code, RnullS(Dr.Cells("bc").Value), rnull(Dr.Cells("acid").Value), rnull(Dr.Cells("brid").Value), DbService1)
+                        RctDataFn.AddMHashcol("M1", Val(Txtvou.Text), CStr(ComputerName()), slno, RnullS(Dr.Cells("billno").Value), Date.ParseExact(Trim(RnullS(Dr.Cells("billdt").Value)), "dd/MM/yyyy", System.Globalization.CultureInfo.CurrentCulture), rnull(Dr.Cells("adjamt").Value), rnull(Dr.Cells("disamt").Value), 0, 0, Code, RnullS(Dr.Cells("bc").Value), rnull(Dr.Cells("acid").Value), rnull(Dr.Cells("brid").Value), DbService1)
                     Catch ex As Exception
                         MessageBox.Show(Err.Description)
                     End Try
@@ -29,7 +29,8 @@ Partial Public Class ContraXgrid
             Next
             ColGrid.Tag = ""
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
+            ColGrid.Tag = ""
         End Try
     End Sub
 
@@ -184,6 +185,7 @@ NextBill:
                 Calc_Coltotal()
                 ColGrid.Focus()
             Catch ex As Exception
+                MessageBox.Show(ex.Message)
             End Try
         Catch ex As Exception
         End Try
@@ -268,11 +270,11 @@ NextBill:
 
             Col = New DataColumn("Select")
             Col.DataType = Type.GetType("System.Boolean")
+            ' DefaultValue is set before the column is added, so rows already in the table get
+            ' False.
+            Col.DefaultValue = False
             RtcOUtdt.Columns.Add(Col)
             DgvOut.DataSource = RtcOUtdt
-            ' DefaultValue is set after the column is added, so it applies only to rows added
-            ' later.
-            Col.DefaultValue = False
 
             With DgvOut.Columns
                 .Item("Billno").Width = 100
@@ -330,6 +332,7 @@ NextBill:
             SendKeys.Send("{Tab}")
             SendKeys.Send("{Tab}")
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
