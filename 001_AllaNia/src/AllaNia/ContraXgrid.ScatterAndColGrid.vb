@@ -173,6 +173,7 @@ Partial Public Class ContraXgrid
             Summary.SummaryType = DevExpress.Data.SummaryItemType.Sum
             Summary.ShowInGroupColumnFooter = GridView2.Columns("CrAmount")
             Summary.DisplayFormat = "{0:n" & m_IDecpos.ToString & "}"
+            GridView2.GroupSummary.Clear()
             GridView2.GroupSummary.Add(Summary)
 
             ' This column-footer sum is separate from the group summary above.
@@ -278,6 +279,7 @@ Partial Public Class ContraXgrid
             scatter()
 exitsub:
         Catch
+            e.Cancel = True
         End Try
     End Sub
     Private Sub dtpdt_Validating(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles dtpdt.Validating
