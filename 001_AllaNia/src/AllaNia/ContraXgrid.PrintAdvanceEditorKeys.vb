@@ -176,6 +176,7 @@ Partial Public Class ContraXgrid
         Dim tot As Double = 0
 
         Dim C1 As DataColumn
+        If ColGrid.CurrentRow Is Nothing Then Exit Sub
         FraCol.Enabled = False
 
         ' Needs a current row in ColGrid; reading CurrentRow.Index fails when there is none.
@@ -357,6 +358,7 @@ Partial Public Class ContraXgrid
 
     Private Sub DgvAdv_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles DgvAdv.MouseClick
         ' A click anywhere in the grid toggles Sel on the current row, then totals are redone.
+        If DgvAdv.CurrentRow Is Nothing Then Exit Sub
         If DgvAdv.Rows(DgvAdv.CurrentRow.Index).Cells("Sel").Value = True Then
             DgvAdv.Rows(DgvAdv.CurrentRow.Index).Cells("Sel").Value = False
         Else
