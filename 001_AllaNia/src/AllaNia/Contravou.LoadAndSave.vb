@@ -86,6 +86,7 @@ Partial Public Class Contravou
                 LblCashbal.Text = Trim(TransformN(Math.Abs(Clb), 13, m_IDecpos, True, "")) + IIf(Clb < 0, " Cr", " Dr")
             End If
         Catch
+            If e IsNot Nothing Then e.Cancel = True
         End Try
     End Sub
     Private Sub TxtBc_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TxtBc.KeyDown
