@@ -125,6 +125,7 @@ l1:
                 Calc_Coltotal()
                 ColGrid.Focus()
             Catch ex As Exception
+                MessageBox.Show(Err.Description)
             End Try
         Catch ex As Exception
         End Try
