@@ -35,6 +35,9 @@ Public Class CounterClose
             BtnPrint.Enabled = False
             Dim retStr As New StringWriter
 
+            DgvSalesMan.EndEdit()
+            Calc_Total()
+            Me.BindingContext(DgvSalesMan.DataSource).EndCurrentEdit()
 
             Vdt = DgvSalesMan.DataSource
             ' WriteXml needs a non-empty table name, and each row is written as a "Table" element,
