@@ -383,8 +383,8 @@ Partial Public Class CreditNote
         If Len(Trim(TxtRc.Text)) = 0 Then MsgBox("Salesman Code blank") : TxtRc.Focus() : Exit Sub
         ' A customer is required unless the branch record has Brcashier set.
         If Len(Trim(TxtCrCode.Text)) = 0 And BRdata.Brcashier = 0 Then MsgBox("Customer Code Not Entered") : TxtCrCode.Focus() : Exit Sub
-        If Len(Trim(Txtaccod.Text)) = 0 Then MsgBox("Credit A/c Code is not entered") : Txtaccod.Focus()
-        If Sysc.RefMand = 1 And Trim(txtorderno.Text) = "" Then MsgBox("Bill reference is mandatory") : txtorderno.Focus()
+        If Len(Trim(Txtaccod.Text)) = 0 Then MsgBox("Credit A/c Code is not entered") : Txtaccod.Focus() : Exit Sub
+        If Sysc.RefMand = 1 And Trim(txtorderno.Text) = "" Then MsgBox("Bill reference is mandatory") : txtorderno.Focus() : Exit Sub
         Dim mSr As Integer
         For mSr = 1 To KtFlex1.Rows - 1
             If Len(Trim(RnullS(KtFlex1.TextMatrix(mSr, 1)))) Then
