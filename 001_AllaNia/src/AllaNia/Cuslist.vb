@@ -171,13 +171,17 @@ Public Class Cuslist
         ' runs.
         BtnOk.Enabled = False
 
-        If Ledflg = True Then
-            Call Get_ledger(Trim(LedCode))
+        Try
+            If Ledflg = True Then
+                Call Get_ledger(Trim(LedCode))
+                BtnOk.Enabled = True
+            Else
+                Call Load_Details()
+                BtnOk.Enabled = True
+            End If
+        Finally
             BtnOk.Enabled = True
-        Else
-            Call Load_Details()
-            BtnOk.Enabled = True
-        End If
+        End Try
 
 
     End Sub
