@@ -537,6 +537,11 @@ Namespace DevExpress.XtraGrid.Views.Base
             End Get
         End Property
 
+        ''' <summary>True for a handle of a data row (the stand-in shows no group rows of their own).</summary>
+        Public Function IsDataRow(rowHandle As Integer) As Boolean
+            Return rowHandle >= 0 AndAlso rowHandle < RowCount
+        End Function
+
         Friend Function RowOf(rowHandle As Integer) As DataRowView
             If m_Data Is Nothing Then Return Nothing
             If rowHandle = GridControl.NewItemRowHandle Then Return Nothing

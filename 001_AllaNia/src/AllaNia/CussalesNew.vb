@@ -29,6 +29,7 @@ Public Class CussalesNew
 
     Dim Crow As Integer
     Dim LedCode As String
+    Dim LedId As Double
     Dim Ledflg As Boolean
     ''' <summary>
     ''' Holds the last summary result. Returning from a bill's lines rebinds this table, so no
@@ -278,7 +279,7 @@ Public Class CussalesNew
         BtnOk.Enabled = False
         ' While a bill's lines are showing, Show reloads that bill instead of the summary.
         If Ledflg = True Then
-            Call Get_ledger(Trim(LedCode))
+            Call Get_ledger(LedId)
             BtnOk.Enabled = True
             Exit Sub
         End If
@@ -483,13 +484,14 @@ Public Class CussalesNew
     End Sub
 
     Private Sub GridView1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles GridView1.KeyDown
-        If e.KeyCode = Keys.Enter Then
+        If e.KeyCode = Keys.Enter AndAlso GridView1.IsDataRow(Crow) Then
 
             ' The row is saved here so GridV can put focus back on it after Escape.
             Mrow = Crow
-            ' LedCode is kept for the print header and for reloading the bill on Show.
+            ' LedCode is kept for the print header, and LedId for reloading the bill on Show.
             LedCode = Trim(RnullS(GridView1.GetRowCellValue(Crow, "BillNo")))
-            Call Get_ledger(rnull(GridView1.GetRowCellValue(Crow, "Id")))
+            LedId = rnull(GridView1.GetRowCellValue(Crow, "Id"))
+            Call Get_ledger(LedId)
 
 
         End If
