@@ -46,7 +46,7 @@ Partial Public Class DCReturn
                 prate = rnull(KtFlex1.TextMatrix(rowind, 6))
 
                 If m_Incl = 1 Then
-                    prate = Math.Round(prate / (100 + rnull(KtFlex1.TextMatrix(rowind, 6)) + rnull(KtFlex1.TextMatrix(rowind, 19))) * 100, m_IDecpos)
+                    prate = Math.Round(prate / (100 + rnull(KtFlex1.TextMatrix(rowind, 9)) + rnull(KtFlex1.TextMatrix(rowind, 19))) * 100, m_IDecpos)
                 End If
 
 
@@ -393,12 +393,15 @@ Partial Public Class DCReturn
         ' The image goes through a file and the PictureBox, then its PNG bytes are stored under
         ' the bill number.
         qrCodeBmp.Save(QRCodeImagePath)
+        qrCodeBmp.Dispose()
+        img.Dispose()
         PictureBox1.Load(QRCodeImagePath)
         ms = New MemoryStream
         PictureBox1.Refresh()
         PictureBox1.Image.Save(ms, System.Drawing.Imaging.ImageFormat.Png)
         imageBytes = ms.GetBuffer()
         Application.DoEvents()
+        PictureBox1.Image.Dispose()
         PictureBox1.Image = Nothing
         DbService1.ADDQRIMAGE(m_Constring, imageBytes, qbillno)
         Application.DoEvents()
@@ -495,6 +498,8 @@ Partial Public Class DCReturn
             For i = 1 To IIf(Sysc.TopMargin = 0, 1, Sysc.TopMargin)
                 rptdoc.PrintToPrinter(1, False, 1, 999)
             Next
+            rptdoc.Close()
+            rptdoc.Dispose()
         Else
             CRVPRD.CrptV.ReportSource = rptdoc
             CRVPRD.Show()
