@@ -255,7 +255,7 @@ Partial Public Class DCReturn
 
         ' Calls the salesman check directly so that LblRc shows the name for the code just taken
         ' from the notes.
-        TxtRc_Validating(Me, Nothing)
+        TxtRc_Validating(Me, New System.ComponentModel.CancelEventArgs())
         Call Calc_Total()
         KtFlex1.Focus()
 
@@ -375,6 +375,7 @@ Partial Public Class DCReturn
                 Call Calc_Total()
                 TxtCrCode.Focus()
             Catch ex As Exception
+                MsgBox(ex.Message)
 
             End Try
         End If
