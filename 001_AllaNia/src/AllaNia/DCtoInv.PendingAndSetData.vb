@@ -400,11 +400,7 @@ Namespace allaNia
                     FraSub.Visible = False
                     TxtCrCode.Focus()
                 Else
-                    If MsgBox("Do You Want to Exit", vbDefaultButton2 + vbQuestion + vbYesNo) = vbYes Then
-                        Me.Close()
-                    Else
-
-                    End If
+                    Me.Close()
                 End If
 
             ElseIf e.KeyCode = Keys.Enter Then
