@@ -407,28 +407,42 @@ flow:
 
 
     Private Sub View_TFRBill(ByVal Billno As String, ByVal Brcod As String, ByVal Typ As Integer, ByVal Opt As String, ByVal Hd As String)
-        On Error Resume Next
-        Dim Obj As New Rpt_Viewer
-        Dim Adt, Cdt, dtt As DataTable
         Dim Rptdocument As New ReportDocument
-        Adt = New DataTable
-        Cdt = New DataTable
-        dtt = New DataTable
-        Adt = BilldataFn.RPT_TFRBILL(Billno, Brcod, Typ)
-        Rptdocument.Load(System.Windows.Forms.Application.StartupPath & "\Reports\TRANSFER.RPT")
-        Rptdocument.SetDataSource(Adt)
-        Rptdocument.SetParameterValue("cpy", Trim(Opt))
-        Rptdocument.SetParameterValue("HD", Trim(Hd))
-        If ChkPrint.Checked = True Then
-            ' Sysc.TopMargin is used as the number of printed copies, with at least one.
-            For i = 1 To IIf(Sysc.TopMargin = 0, 1, Sysc.TopMargin) Step 1
-                ' Pages 1 to 999 print the whole report.
-                Rptdocument.PrintToPrinter(1, False, 1, 999)
-            Next i
-        Else
-            Obj.CrptV.ReportSource = Rptdocument
-            Obj.Show()
-        End If
+        Dim Shown As Boolean = False
+        Try
+            Dim Obj As New Rpt_Viewer
+            Dim Adt, Cdt, dtt As DataTable
+            Adt = New DataTable
+            Cdt = New DataTable
+            dtt = New DataTable
+            Adt = BilldataFn.RPT_TFRBILL(Billno, Brcod, Typ)
+            Rptdocument.Load(System.Windows.Forms.Application.StartupPath & "\Reports\TRANSFER.RPT")
+            Rptdocument.SetDataSource(Adt)
+            Rptdocument.SetParameterValue("cpy", Trim(Opt))
+            Rptdocument.SetParameterValue("HD", Trim(Hd))
+            If ChkPrint.Checked = True Then
+                ' Sysc.TopMargin is used as the number of printed copies, with at least one.
+                For i = 1 To IIf(Sysc.TopMargin = 0, 1, Sysc.TopMargin) Step 1
+                    ' Pages 1 to 999 print the whole report.
+                    Rptdocument.PrintToPrinter(1, False, 1, 999)
+                Next i
+            Else
+                Obj.CrptV.ReportSource = Rptdocument
+                AddHandler Obj.FormClosed, Sub(s, ev)
+                                               Rptdocument.Close()
+                                               Rptdocument.Dispose()
+                                           End Sub
+                Obj.Show()
+                Shown = True
+            End If
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        Finally
+            If Not Shown Then
+                Rptdocument.Close()
+                Rptdocument.Dispose()
+            End If
+        End Try
     End Sub
 
     Private Function QRstring() As String
