@@ -72,6 +72,7 @@ Partial Public Class DCtoInv
             End If
             Lblcancelbrcod.Text = BRdata.Brnm
         Catch
+            e.Cancel = True
         End Try
     End Sub
     Private Sub TxtCopybranch_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtCopybranch.Validating
@@ -87,6 +88,7 @@ Partial Public Class DCtoInv
             End If
             LblCopyBranch.Text = BRdata.Brnm
         Catch
+            e.Cancel = True
         End Try
     End Sub
 
