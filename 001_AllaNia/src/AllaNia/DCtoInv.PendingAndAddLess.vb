@@ -24,15 +24,14 @@ Partial Public Class DCtoInv
                     TxtShip3.Text = RnullS(DgvPend.Rows(z).Cells("SHIP3").Value)
                     TxtSoNo.Text = RnullS(DgvPend.Rows(z).Cells("WorkOrderNo").Value)
                     TxtNotes.Text = RnullS(DgvPend.Rows(z).Cells("Notes").Value)
-                    ' The currency fields come from the grid's current row, not from the selected
-                    ' row z.
-                    TxtCurcod.Text = rnull(DgvPend.Rows(DgvPend.CurrentRow.Index).Cells("CURCOD").Value)
-                    LblCurrency.Text = RnullS(DgvPend.Rows(DgvPend.CurrentRow.Index).Cells("CURRENCY").Value)
-                    TxtCurrate.Text = rnull(DgvPend.Rows(DgvPend.CurrentRow.Index).Cells("CURRATE").Value)
-                    If rnull(DgvPend.Rows(DgvPend.CurrentRow.Index).Cells("EXPORT").Value) = 1 Then
+                    ' The currency fields come from the selected row z.
+                    TxtCurcod.Text = rnull(DgvPend.Rows(z).Cells("CURCOD").Value)
+                    LblCurrency.Text = RnullS(DgvPend.Rows(z).Cells("CURRENCY").Value)
+                    TxtCurrate.Text = rnull(DgvPend.Rows(z).Cells("CURRATE").Value)
+                    If rnull(DgvPend.Rows(z).Cells("EXPORT").Value) = 1 Then
                         ' Decpos is changed here, before the row's amounts are formatted, so the
                         ' currency's decimal places apply to the lines that follow.
-                        ChkExport.Checked = True : Decpos = rnull(DgvPend.Rows(DgvPend.CurrentRow.Index).Cells("DECPOS").Value) : PnlCurrency.Visible = True
+                        ChkExport.Checked = True : Decpos = rnull(DgvPend.Rows(z).Cells("DECPOS").Value) : PnlCurrency.Visible = True
                     End If
                     ' RC and mobile are only overwritten when the note has a value, so an earlier
                     ' nonblank value is kept.
