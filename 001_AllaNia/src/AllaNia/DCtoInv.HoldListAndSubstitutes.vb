@@ -105,7 +105,7 @@ Partial Public Class DCtoInv
                         KtFlex1.TextMatrix(KtFlex1.Rows - 1, grpcol.ItemName) = ProData.CPM_NM
                         ' If any of these elements is missing, SelectSingleNode returns Nothing
                         ' and reading InnerText throws. Rows added so far remain, but the rest of
-                        ' the file and Calc_Total are skipped.
+                        ' the file is skipped and the error is shown.
                         KtFlex1.TextMatrix(KtFlex1.Rows - 1, grpcol.qty) = Trim(RnullS(xN.SelectSingleNode("TRD_QTY").InnerText))
                         KtFlex1.TextMatrix(KtFlex1.Rows - 1, grpcol.bonus) = rnull(xN.SelectSingleNode("TRD_BUN").InnerText)
                         KtFlex1.TextMatrix(KtFlex1.Rows - 1, grpcol.Free) = Trim(RnullS(xN.SelectSingleNode("TRD_FRQ").InnerText))
@@ -142,7 +142,8 @@ Partial Public Class DCtoInv
                 Calc_Total()
                 Me.TxtCrCode.Focus()
             Catch ex As Exception
-
+                Calc_Total()
+                MsgBox(ex.Message)
             End Try
 
         End If
