@@ -178,14 +178,14 @@ Public Class DRNote
 
 
             ' Leopc takes the code of the first ledger row. An empty grid makes this throw, and
-            ' the error is shown by the Catch below.
+            ' the caller shows the error.
             RctData.Leopc = Trim(RnullS(DgvVehicle.Item(1, 0).Value))
             RctData.Vouno = Val(TxtVou.Text)
             RctData.Det = DtStr.ToString
             RctDataFn.AddODRVou(RctData, RctData.Det, Me.DbService1)
 
         Catch ex As Exception
-            MsgBox(Err.Description)
+            Throw
         End Try
     End Sub
     Private Sub CmdSave_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdSave.Click
@@ -202,8 +202,8 @@ Public Class DRNote
 
                 End If
             End If
-            ' SaveData handles and shows its own errors, so ClearAll and the refocus follow it
-            ' either way.
+            ' SaveData passes its errors up, so ClearAll and the refocus run only after a
+            ' successful save.
             SaveData()
             ClearAll()
             TxtVou.Focus()
@@ -679,6 +679,9 @@ NxRec:
 
     Private Sub DgvVehicle_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DgvVehicle.CellEndEdit
         On Error Resume Next
+        ' The commit writes the typed text back: a code picked with its name ("name|code") keeps
+        ' only the code, as CellValidating checked it.
+        If e.ColumnIndex = 1 AndAlso InStr(RnullS(DgvVehicle.Item(1, e.RowIndex).Value), "|") > 0 Then DgvVehicle.Item(1, e.RowIndex).Value = Split(RnullS(DgvVehicle.Item(1, e.RowIndex).Value), "|")(1)
         ' The amount column is reformatted to the configured number of decimals once its edit
         ' ends.
         If DgvVehicle.CurrentCell.ColumnIndex = 3 Then
@@ -917,6 +920,7 @@ NxRec:
 
             m_EditingRow = DgvVehicle.CurrentRow.Index
             m_EditCol = DgvVehicle.CurrentCell.ColumnIndex
+            sSrchFlg = ""
 
             If DgvVehicle.CurrentCell.ColumnIndex = 1 AndAlso TypeOf e.Control Is TextBox Then
 
@@ -984,7 +988,7 @@ NxRec:
     End Sub
 
     Private Sub ColGrid_CellMouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles ColGrid.CellMouseClick
-        If e.ColumnIndex = 8 Then
+        If e.ColumnIndex = 8 AndAlso e.RowIndex >= 0 Then
             If ColGrid.Rows(e.RowIndex).Cells("Sel").Value = True Then
                 ColGrid.Rows(e.RowIndex).Cells("Adjamt").Value = 0
                 ColGrid.Rows(e.RowIndex).Cells("Sel").Value = False
@@ -1124,7 +1128,7 @@ NxRec:
                     ' A failure on one bill is shown and the loop carries on with the rest, so a
                     ' partial set of adjustments can be stored.
                     Try
-                        RctDataFn.AddHashcol("OD", Val(TxtVou.Text), ComputerName(), slno, RnullS(objrow.Cells("billno").Value), CDate(objrow.Cells("billdt").Value), rnull(objrow.Cells("adjamt").Value), rnull(objrow.Cells("disamt").Value), 0, 0, Code, RnullS(objrow.Cells("avtyp").Value), rnull(objrow.Cells("avno").Value), rnull(objrow.Cells("asn").Value), Acid, Val(txtBc.Tag), Me.DbService1)
+                        RctDataFn.AddHashcol("OD", Val(TxtVou.Text), ComputerName(), slno, RnullS(objrow.Cells("billno").Value), Date.ParseExact(Trim(RnullS(objrow.Cells("billdt").Value)), "dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture), rnull(objrow.Cells("adjamt").Value), rnull(objrow.Cells("disamt").Value), 0, 0, Code, RnullS(objrow.Cells("avtyp").Value), rnull(objrow.Cells("avno").Value), rnull(objrow.Cells("asn").Value), Acid, Val(txtBc.Tag), Me.DbService1)
                     Catch ex As Exception
                         MessageBox.Show(Err.Description)
                     End Try
