@@ -171,6 +171,7 @@ Public Class DcPending
                 Gsum.SummaryType = SummaryItemType.Sum
                 Gsum.ShowInGroupColumnFooter = GridView1.Columns("Amount")
                 Gsum.DisplayFormat = "{0:n" & m_IDecpos.ToString & "}"
+                GridView1.GroupSummary.Clear()
                 GridView1.GroupSummary.Add(Gsum)
                 'Footer Summary
                 GridView1.Columns.ColumnByFieldName("Amount").SummaryItem.SummaryType = DevExpress.Data.SummaryItemType.Sum
@@ -333,9 +334,8 @@ Public Class DcPending
                 Add = (T1 / IIf(t = 0, 1, t)) * (rnull(dr.Item("rd_AMT")) - (rnull(dr.Item("rd_disamt"))))
                 AddAmt = Add - (rnull(dr.Item("rd_AMT")) - (rnull(dr.Item("rd_disamt"))))
                 ' AddPer is this line's share of the net header charges (T1 - t), as a percent.
-                ' When T1 equals t the operands are Doubles, so the result is NaN rather than an
-                ' exception.
-                AddPer = (AddAmt / (T1 - t)) * 100
+                ' When T1 equals t there are no charges to share, so AddPer is 0.
+                AddPer = IIf(T1 = t, 0, (AddAmt / (T1 - t)) * 100)
 
                 i = i + 1
                 ' The values must follow the column order declared for M_DT3 above. Qty is
@@ -431,6 +431,7 @@ Public Class DcPending
             Gsum.SummaryType = SummaryItemType.Sum
             Gsum.ShowInGroupColumnFooter = LedView.Columns("Amount")
             Gsum.DisplayFormat = "Total {0:n" & m_IDecpos.ToString & "}"
+            LedView.GroupSummary.Clear()
             LedView.GroupSummary.Add(Gsum)
             'Footer Summary
             LedView.Columns.ColumnByFieldName("Amount").SummaryItem.SummaryType = DevExpress.Data.SummaryItemType.Sum
