@@ -172,6 +172,7 @@ Public Class Difflist
                 ' Each value column gets two sums. The group summary item totals each group under
                 ' that column. The column's own SummaryItem gives the grand total in the footer,
                 ' which the designer turns on with ShowFooter.
+                GridView1.GroupSummary.Clear()
                 Dim DiscAmount_Group As New GridGroupSummaryItem()
                 DiscAmount_Group.FieldName = "PhyStockValue"
                 DiscAmount_Group.SummaryType = DevExpress.Data.SummaryItemType.Sum
@@ -227,8 +228,11 @@ Public Class Difflist
             Dim dt_OutStanding As New DataTable
             ' The button stays disabled while the web service call runs.
             BtnOk.Enabled = False
-            Call Load_Details()
-            BtnOk.Enabled = True
+            Try
+                Call Load_Details()
+            Finally
+                BtnOk.Enabled = True
+            End Try
         End If
     End Sub
     Private Sub txtBc_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtBc.KeyDown
@@ -257,7 +261,8 @@ Public Class Difflist
             End If
             LblBc.Text = Brdata.Brnm
         Catch ex As Exception
-
+            LblBc.Text = ""
+            e.Cancel = True
         End Try
 
     End Sub
