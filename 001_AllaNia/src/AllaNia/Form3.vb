@@ -30,6 +30,7 @@ Public Class Form3
 
 
         Dim ps As New PrintingSystem()
+        gr = ps.Graph
 
 
         ' Creating header
@@ -48,8 +49,6 @@ Public Class Form3
 
     Private Sub Form3_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
 
-        PrintableComponentLink1.ShowPreview()
-
         PrintingSystem1.PageSettings.TopMargin = 5
         PrintingSystem1.PageSettings.BottomMargin = 5
         PrintingSystem1.PageSettings.LeftMargin = 5
@@ -59,6 +58,7 @@ Public Class Form3
         ' The three entries fill the left, centre and right footer slots; only the right one shows
         ' the page count.
         CType(PrintableComponentLink1.PageHeaderFooter, PageHeaderFooter).Footer.Content.AddRange(New String() {"", "", "Pages: [Page # of Pages #]"})
+        PrintableComponentLink1.ShowPreview()
         DocumentViewer1.Refresh()
     End Sub
 
