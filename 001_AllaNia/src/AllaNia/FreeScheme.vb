@@ -58,14 +58,21 @@ Public Class FreeScheme
         txtpmcod.Text = Fdata.OmPmcod
         TxtQty.Text = Fdata.OmQty
         Prodatafn.GetProMas(txtpmcod.Text, Prodata)
-        ' If the product is not found, the label keeps its previous text.
+        ' If the product is not found, the label is cleared.
         If Prodata.CPM_EXIST Then
             LblPmcod.Text = Prodata.CPM_NM
+        Else
+            LblPmcod.Text = ""
         End If
     End Sub
     Function SetData() As Boolean
-        ' No check sets this to False, so Save always calls Insertdata.
+        ' A blank offer name sets this to False, so Save does not call Insertdata.
         SetData = True
+        If Trim(txtname.Text) = "" Then
+            SetData = False
+            MessageBox.Show("Name Cannot be blank")
+            Exit Function
+        End If
         Fdata.Omid = Val(txtname.Tag)
         Fdata.OmDtf = Format(DtpDtf.Value, "yyyy-MM-dd")
         Fdata.OmDtt = Format(DtpDtt.Value, "yyyy-MM-dd")
@@ -81,6 +88,9 @@ Public Class FreeScheme
     Private Sub Btnsave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSave.Click
         If SetData() Then
             FdataFn.Insertdata(Fdata)
+        Else
+            txtname.Focus()
+            Exit Sub
         End If
         ' The offer names are reloaded so a newly saved name appears in the suggestions.
         getOfferMasData(DataCollectionOffer)
