@@ -420,7 +420,7 @@ Public Class GSTR1B2B
     End Sub
     Private Sub BtnNextSrch_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnNextSrch.Click
         ' Starts after the current row, so repeated clicks step through the matches.
-        Call Search(RptView.CurrentRow.Index + 1)
+        If RptView.CurrentRow Is Nothing Then Call Search(0) Else Call Search(RptView.CurrentRow.Index + 1)
     End Sub
     Private Sub RptView_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles RptView.CellContentClick
 
