@@ -45,7 +45,7 @@ Public Class GSTR1B2CS
             Dim Col As Integer
             srch = 0
             For RW = R To RptView.Rows.Count - 1
-                For Col = 0 To 6
+                For Col = 0 To RptView.Columns.Count - 1
                     If RnullS(RptView.Item(Col, RW).Value).ToString.ToUpper.Contains(Txtsrch.Text.ToUpper) And RptView.Item(Col, RW).Visible = True Then
                         RptView.Rows(RW).Cells(Col).Selected = True
                         Application.DoEvents()
@@ -102,6 +102,7 @@ Public Class GSTR1B2CS
             If Len(Trim(m_BranchCode)) <> 0 Then
                 txtBc.ReadOnly = True
                 txtBc.Text = m_BranchCode
+                Srv.Url = m_URL
                 BrdataFn.GetBrmas(txtBc.Text, Brdata, Srv)
                 LblBc.Text = Brdata.Brnm
                 txtBc.TabStop = False
@@ -316,7 +317,7 @@ Public Class GSTR1B2CS
     Private Sub BtnNextSrch_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BtnNextSrch.Click
         ' Find Next starts at the row after the current one, so a second match in the same row is
         ' skipped.
-        Call Search(RptView.CurrentRow.Index + 1)
+        If RptView.CurrentRow Is Nothing Then Call Search(0) Else Call Search(RptView.CurrentRow.Index + 1)
     End Sub
     Private Sub txtBc_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles txtBc.KeyDown
         Try
