@@ -152,8 +152,8 @@ Public Class GpBil
             gam = gam + dt_Cost
             ' Rates are per bundle, not per unit. Amount 120, qty 24 and bun 12 give a rate of 60.
             ' The cost rate below works the same way.
-            i = (dt_Ovrall / rnull(dr("sd_qty"))) * rnull(dr("sd_bun"))
-            TValue = (dt_Cost / rnull(dr("sd_qty"))) * rnull(dr("sd_bun"))
+            i = (dt_Ovrall / rnull(dr("sd_qty"))) * IIf(rnull(dr("sd_bun")) = 0, 1, rnull(dr("sd_bun")))
+            TValue = (dt_Cost / rnull(dr("sd_qty"))) * IIf(rnull(dr("sd_bun")) = 0, 1, rnull(dr("sd_bun")))
             ' Qty is shown in bundles: 24 / 12 = 2, with a zero bun treated as 1. UOM shows the
             ' bundle size in brackets, e.g. "NOS[12]".
             dt.Rows.Add(New Object() {dN, RnullS(dr("pm_nm")), TransformN(TValue, 10, m_IDecpos), TransformN(i, 10, m_IDecpos), TransformN(h, 6, 2), TransformN(TPrice, 12, m_IDecpos), TransformN(rnull(dr("sd_qty")) / IIf(rnull(dr("sd_bun")) = 0, 1, rnull(dr("sd_bun"))), 10, 0), Trim(RnullS(dr("sd_uom"))) & "[" & Trim(RnullS(dr("sd_bun"))) & "]", TransformN(dt_Ovrall, 12, m_IDecpos), RnullS(dr("rm_nm")), ""})
