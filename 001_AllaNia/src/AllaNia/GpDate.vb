@@ -154,11 +154,12 @@ Public Class GpDate
         Dim p As Double
 
 
-        ' Flushes the last day's group. If no rows were returned, this still adds a row dated
-        ' 01/01/1900 with zero figures.
+        ' Flushes the last day's group. If no rows were returned, no day row is added.
         p = (((bval1 - scost) / IIf(bval1 = 0, 1, bval1)) * 100)
 
-        tDtranstatement.Rows.Add(Format(LoopDate, "dd/MM/yyyy"), TransformN(bval1, 12, m_IDecpos), TransformN(scost, 12, m_IDecpos), TransformN(sSp, 12, m_IDecpos), TransformN(p, 6, 2), "")
+        If ColData = True Then
+            tDtranstatement.Rows.Add(Format(LoopDate, "dd/MM/yyyy"), TransformN(bval1, 12, m_IDecpos), TransformN(scost, 12, m_IDecpos), TransformN(sSp, 12, m_IDecpos), TransformN(p, 6, 2), "")
+        End If
 
         p = (((tSale - tcost) / IIf(tSale = 0, 1, tSale)) * 100)
 
