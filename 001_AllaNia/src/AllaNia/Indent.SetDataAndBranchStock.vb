@@ -162,7 +162,7 @@ Partial Public Class Indent
                 st_qty = Int(rnull(VDR("st_qty")) / IIf(rnull(VDR("St_un")) = 0, 1, rnull(VDR("st_un"))))
                 ' Loose units are what is left after the whole packs. With 53 and 12 that is 53 -
                 ' 48 = 5.
-                st_Loose = rnull(VDR("st_qty")) - st_qty * rnull(VDR("st_un"))
+                st_Loose = rnull(VDR("st_qty")) - st_qty * IIf(rnull(VDR("St_un")) = 0, 1, rnull(VDR("st_un")))
                 TotalCartons = TotalCartons + st_qty
                 TotalLoose = TotalLoose + st_Loose
                 dtBrstock.Rows.Add(RnullS(VDR("branch")), _
