@@ -182,7 +182,7 @@ SkipDet:
 
             Calc_Total()
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
         End Try
 
         Try
@@ -266,7 +266,7 @@ SkipDet:
         KtFlex1.set_TextMatrix(0, 24, "controled")
         KtFlex1.set_TextMatrix(0, 25, "GIT2")
         If m_ShowCost = 0 Then
-            KtFlex1.set_ColWidth(10, 0)
+            KtFlex1.set_ColWidth(9, 0)
             LblNet.Visible = False
         End If
         KtFlex1.set_ColAlignment(1, 1)
@@ -279,9 +279,9 @@ SkipDet:
         ' so they stay reachable.
         KtFlex1.SkipCol = "00,02,03,04,05,06,07,09,10,11,12,13,14,15,16,17,18"
         KtFlex1.Refresh()
+        KtFlex1.ColFormat(7, Flexsg.sgFormat.Numeric, 10, 0)
         KtFlex1.ColFormat(8, Flexsg.sgFormat.Numeric, 10, 0)
-        KtFlex1.ColFormat(9, Flexsg.sgFormat.Numeric, 10, 0)
-        KtFlex1.ColFormat(10, Flexsg.sgFormat.Numeric, 12, m_IDecpos)
+        KtFlex1.ColFormat(9, Flexsg.sgFormat.Numeric, 12, m_IDecpos)
         Calc_Total()
         ' Row 1 is the first data row, below the fixed header row.
         KtFlex1.Row = 1
@@ -294,11 +294,11 @@ SkipDet:
         Calc_Total()
         If Setdata() Then
             RctdataFn.AddIndent(RctData)
+            ' These two lines run only when Setdata returns True. After a save, the form stays in
+            ' editing mode and shows RctData's voucher number.
+            Editing = True
+            txtVouNo.Text = RctData.Trhvn
         End If
-        ' These two lines run whether or not Setdata returns True. After a save, the form stays in
-        ' editing mode and shows RctData's voucher number.
-        Editing = True
-        txtVouNo.Text = RctData.Trhvn
     End Sub
 
 End Class
