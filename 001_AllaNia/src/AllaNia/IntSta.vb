@@ -252,6 +252,7 @@ L2:     Next
 
         ' Group summaries give per-party totals in each group footer. The column SummaryItems
         ' below give grand totals in the view footer.
+        GridView1.GroupSummary.Clear()
         grouptotal = New DevExpress.XtraGrid.GridGroupSummaryItem
         grouptotal.FieldName = "Interest"
         grouptotal.SummaryType = DevExpress.Data.SummaryItemType.Sum
@@ -290,8 +291,11 @@ L2:     Next
     ''' </summary>
     Private Sub BtnGenerate_Click(sender As System.Object, e As System.EventArgs) Handles BtnOk.Click
         BtnOk.Enabled = False
-        Load_Details()
-        BtnOk.Enabled = True
+        Try
+            Load_Details()
+        Finally
+            BtnOk.Enabled = True
+        End Try
     End Sub
 
     Private Sub btnexit_Click(sender As Object, e As System.EventArgs) Handles BtnClose.Click
@@ -545,7 +549,7 @@ L2:     Next
         SaveFileDialog1.FileName = "DAYBOOK"
         If CmbExport.SelectedIndex = 0 Then
             SaveFileDialog1.DefaultExt = "xlsx"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             fname = SaveFileDialog1.FileName
             If Schflg Then
                 SchView.ExportToXlsx(fname)
@@ -559,7 +563,7 @@ L2:     Next
 
         If CmbExport.SelectedIndex = 1 Then
             SaveFileDialog1.DefaultExt = "xls"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             fname = SaveFileDialog1.FileName
             If Schflg Then
                 SchView.ExportToXls(fname)
@@ -573,7 +577,7 @@ L2:     Next
 
         If CmbExport.SelectedIndex = 2 Then
             SaveFileDialog1.DefaultExt = "PDF"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             fname = SaveFileDialog1.FileName
             If Schflg Then
                 SchView.ExportToPdf(fname)
@@ -587,7 +591,7 @@ L2:     Next
 
         If CmbExport.SelectedIndex = 3 Then
             SaveFileDialog1.DefaultExt = "Docx"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             fname = SaveFileDialog1.FileName
             If Schflg Then
                 SchView.ExportToDocx(fname)
@@ -601,7 +605,7 @@ L2:     Next
 
         If CmbExport.SelectedIndex = 4 Then
             SaveFileDialog1.DefaultExt = "HTML"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             fname = SaveFileDialog1.FileName
             If Schflg Then
                 SchView.ExportToHtml(fname)
@@ -615,7 +619,7 @@ L2:     Next
 
         If CmbExport.SelectedIndex = 5 Then
             SaveFileDialog1.DefaultExt = "CSV"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             fname = SaveFileDialog1.FileName
             If Schflg Then
                 SchView.ExportToCsv(fname)
@@ -629,7 +633,7 @@ L2:     Next
 
         If CmbExport.SelectedIndex = 6 Then
             SaveFileDialog1.DefaultExt = "RTF"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             fname = SaveFileDialog1.FileName
             If Schflg Then
                 SchView.ExportToRtf(fname)
@@ -643,7 +647,7 @@ L2:     Next
 
         If CmbExport.SelectedIndex = 7 Then
             SaveFileDialog1.DefaultExt = "MHT"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             fname = SaveFileDialog1.FileName
             If Schflg Then
                 SchView.ExportToMht(fname)
@@ -657,7 +661,7 @@ L2:     Next
 
         If CmbExport.SelectedIndex = 8 Then
             SaveFileDialog1.DefaultExt = "TXT"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             fname = SaveFileDialog1.FileName
             If Schflg Then
                 SchView.ExportToText(fname)
