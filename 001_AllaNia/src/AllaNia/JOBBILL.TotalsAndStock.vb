@@ -131,7 +131,7 @@ Partial Public Class JOBBILL
                     If CDbl(m_Incl) = 1 And CmbBtyp.SelectedIndex = 0 Then
                         ' Only bill type 0 with the inclusive setting at 1 rescales the rate here;
                         ' every other bill type bills column 6 as entered.
-                        r = Math.Round(r / (100 + rnull(KtFlex1.TextMatrix(i, 6)) + rnull(KtFlex1.TextMatrix(i, 19))) * 100, m_IDecpos)
+                        r = Math.Round(r / (100 + rnull(KtFlex1.TextMatrix(i, 9)) + rnull(KtFlex1.TextMatrix(i, 19))) * 100, m_IDecpos)
                     End If
                     TAmt1 = (rnull(KtFlex1.TextMatrix(i, 3))) * r
 
