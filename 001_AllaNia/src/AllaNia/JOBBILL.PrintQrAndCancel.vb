@@ -119,6 +119,7 @@ Partial Public Class JOBBILL
             End If
             BRdataFn.GetBrmas(TxtCrCode.Text, BRdata, DbService1)
             If Not BRdata.BrExists Then
+                BRdataFn.GetBrmas(Trim(txtBranch.Text), BRdata, DbService1)
                 e.Cancel = True
                 Exit Sub
             End If
@@ -321,7 +322,10 @@ Partial Public Class JOBBILL
         QrBitmap = New Bitmap(MyImg)
 
         QrBitmap.Save(myfile)
+        QrBitmap.Dispose()
+        MyImg.Dispose()
         PictureBox1.Load(myfile)
+        qms.Dispose()
         qms = New System.IO.MemoryStream()
 
         PictureBox1.Refresh()
@@ -329,7 +333,8 @@ Partial Public Class JOBBILL
         ' The image is encoded to PNG again in memory, because ADDQRIMAGE stores bytes rather than
         ' the file.
         PictureBox1.Image.Save(qms, System.Drawing.Imaging.ImageFormat.Png)
-        Bytes = qms.GetBuffer()
+        Bytes = qms.ToArray()
+        qms.Dispose()
 
         Application.DoEvents()
         PictureBox1.Image = Nothing
@@ -371,6 +376,8 @@ Partial Public Class JOBBILL
             For LP = 1 To IIf(Sysc.TopMargin = 0, 1, Sysc.TopMargin)
                 Rct.PrintToPrinter(1, False, 1, 999)
             Next LP
+            Rct.Close()
+            Rct.Dispose()
 
         Else
             reportForm.CrptV.ReportSource = Rct
@@ -386,6 +393,8 @@ Partial Public Class JOBBILL
                 For LP = 1 To IIf(Sysc.TopMargin = 0, 1, Sysc.TopMargin)
                     PT.PrintToPrinter(1, False, 1, 999)
                 Next LP
+                PT.Close()
+                PT.Dispose()
             Else
                 issreportForm.CrptV.ReportSource = PT
                 issreportForm.Show()
@@ -443,6 +452,8 @@ Partial Public Class JOBBILL
                 e.Cancel = True
             End If
         Catch ex As Exception
+            MsgBox(ex.Message)
+            e.Cancel = True
 
         End Try
     End Sub
