@@ -94,7 +94,7 @@ Partial Public Class JOBBILL
                     If Len(Trim(RnullS(KtFlex1.get_TextMatrix(R, 1)))) <> 0 Then
                         If UCase(Trim(RnullS(KtFlex1.get_TextMatrix(R, 1)))) = UCase(Trim(RnullS(dr.Item("OE_PMCOD")))) Then
                             ProName = Trim(RnullS(KtFlex1.get_TextMatrix(R, 2))) & " " & ProType
-                            KtFlex1.set_TextMatrix(R, 7, CStr(rnull(dr.Item("om_amt"))))
+                            KtFlex1.set_TextMatrix(R, 6, CStr(rnull(dr.Item("om_amt"))))
                         End If
                     End If
                 Next R
