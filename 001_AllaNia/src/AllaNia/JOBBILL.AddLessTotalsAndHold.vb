@@ -203,6 +203,8 @@ Partial Public Class JOBBILL
                 Calc_Total()
                 TxtCrCode.Focus()
             Catch ex As Exception
+                MsgBox("Held bill could not be loaded: " & ex.Message)
+                Calc_Total()
             End Try
 
         End If
