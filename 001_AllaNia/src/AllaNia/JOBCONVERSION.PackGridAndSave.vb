@@ -179,7 +179,7 @@ Partial Public Class JOBCONVERSION
                 KtFlex1.TextMatrix(KtFlex1.Rows - 1, 3) = TransformN(rnull(DRow("JPD_QTY")), 10, m_Iqtypos, True)
                 KtFlex1.TextMatrix(KtFlex1.Rows - 1, 4) = Trim(TransformN(rnull(DRow("JPD_RATE")), 12, m_IDecpos, True))
                 ' Amount is worked out here as quantity times rate, not read from the record.
-                KtFlex1.TextMatrix(KtFlex1.Rows - 1, 5) = Trim(TransformN(rnull(DRow("JPD_QTY")) * rnull(DRow("JPD_RATE")), 12, m_Iqtypos, True))
+                KtFlex1.TextMatrix(KtFlex1.Rows - 1, 5) = Trim(TransformN(rnull(DRow("JPD_QTY")) * rnull(DRow("JPD_RATE")), 12, m_IDecpos, True))
                 KtFlex1.TextMatrix(KtFlex1.Rows - 1, 6) = rnull(DRow("JPD_PMID"))
                 KtFlex1.TextMatrix(KtFlex1.Rows - 1, 8) = TransformN(rnull(DRow("JPD_AQTY")), 10, m_Iqtypos, True)
                 KtFlex1.TextMatrix(KtFlex1.Rows - 1, 9) = rnull(DRow("JPD_STID"))
