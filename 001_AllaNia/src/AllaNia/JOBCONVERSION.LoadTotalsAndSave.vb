@@ -343,7 +343,9 @@ Partial Public Class JOBCONVERSION
         If RctData.Trhvn <> 0 Then
             ' Only 25 characters, starting at position 27 of the service reply, are shown in
             ' LblGrn. A reply shorter than 27 characters leaves the label empty.
+            Err.Clear()
             LblGrn.Text = Mid(RctdataFn.UpdateJOBPRODUCTION(RctData, Format(DtpBdt.Value, "yyyy-MM-dd"), Trim(TxtFromCode.Text), Val(TxtFromCode.Tag)), 27, 25)
+            If Err.Number <> 0 Then MsgBox("Update " & Err.Description) : Exit Sub
             Call ClearAll() : Call ClearFlex() : txtVouNo.Focus()
         End If
 
