@@ -277,33 +277,36 @@ Partial Public Class JOBINWARD
     End Sub
 
     Private Sub cmdUpdate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnUpdate.Click
-        On Error Resume Next
-        Dim adoAc As New DataTable
+        Try
+            Dim adoAc As New DataTable
 
 
-        ' Unlike Save, Update asks for confirmation first, and DefaultButton2 makes No the
-        ' default.
-        If MsgBox("Confirm Y/N", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2) = MsgBoxResult.No Then Exit Sub
+            ' Unlike Save, Update asks for confirmation first, and DefaultButton2 makes No the
+            ' default.
+            If MsgBox("Confirm Y/N", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2) = MsgBoxResult.No Then Exit Sub
 
-        If Len(Trim(txtBillNo.Text)) = 0 Then
-            MessageBox.Show("Bill No. not entered")
-            txtBillNo.Focus()
-            Exit Sub
-        End If
-        If Len(Trim(txtSupCode.Text)) = 0 Then
-            MessageBox.Show("Supplier code not entered")
-            txtSupCode.Focus()
-            Exit Sub
-        End If
-        Savedata()
-        If RctData.Trhvn <> 0 Then
-            ' Shows in LblGrn the 25 characters that start at position 27 of the service reply.
-            LblGrn.Text = Mid(RctdataFn.UpdateJOBINWARD(RctData), 27, 25)
-            ClearAll()
-            ClearFlex()
+            If Len(Trim(txtBillNo.Text)) = 0 Then
+                MessageBox.Show("Bill No. not entered")
+                txtBillNo.Focus()
+                Exit Sub
+            End If
+            If Len(Trim(txtSupCode.Text)) = 0 Then
+                MessageBox.Show("Supplier code not entered")
+                txtSupCode.Focus()
+                Exit Sub
+            End If
+            Savedata()
+            If RctData.Trhvn <> 0 Then
+                ' Shows in LblGrn the 25 characters that start at position 27 of the service reply.
+                LblGrn.Text = Mid(RctdataFn.UpdateJOBINWARD(RctData), 27, 25)
+                ClearAll()
+                ClearFlex()
 
-            txtVouNo.Focus()
-        End If
+                txtVouNo.Focus()
+            End If
+        Catch ex As Exception
+            MsgBox("btnupdate " & Err.Description)
+        End Try
     End Sub
 
     Private Sub cmdExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnexit.Click
