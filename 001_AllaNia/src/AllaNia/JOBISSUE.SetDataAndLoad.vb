@@ -158,8 +158,10 @@ Partial Public Class JOBISSUE
 
     End Sub
 
+    Private mExitConfirmed As Boolean = False
+
     Private Sub SpRct_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If MsgBox("Do You Want to Exit", vbQuestion + vbYesNo + vbDefaultButton2) = vbYes Then
+        If mExitConfirmed OrElse MsgBox("Do You Want to Exit", vbQuestion + vbYesNo + vbDefaultButton2) = vbYes Then
             ' Each half is padded with 20 spaces and cut to 20 characters, which gives two
             ' 20-character display lines.
             PoleDisplay(Mid("       COUNTER" & StrDup(20, " "), 1, 20) & Mid("       CLOSED" & StrDup(20, " "), 1, 20))
@@ -178,6 +180,7 @@ Partial Public Class JOBISSUE
     Private Sub SpRct_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = System.Windows.Forms.Keys.Escape Then
             If MsgBox("Do You Want to Exit", vbQuestion + vbYesNo + vbDefaultButton2) = vbYes Then
+                mExitConfirmed = True
                 Me.Close()
             Else
                 Exit Sub
