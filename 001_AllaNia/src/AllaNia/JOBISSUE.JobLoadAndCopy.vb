@@ -6,8 +6,8 @@ Partial Public Class JOBISSUE
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Rejects an offer over either configured cap and recalculates. Example: total 1000 and 5%
-    ''' gives a ceiling of 50, so an offer of 60 is cleared.
+    ''' When both caps are set, rejects an offer over either of them and recalculates. Example:
+    ''' total 1000 and 5% gives a ceiling of 50, so an offer of 60 is cleared.
     ''' </summary>
     Private Sub lblOffer_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblOffer.LostFocus
         Dim Maxdis As Double
