@@ -49,11 +49,10 @@ Public Class JobImportOutward
         ClearFlex()
     End Sub
     Private Sub ClearFlex()
-        DgvItem.DataSource = Dt
         DgvItem.EnableHeadersVisualStyles = False
         DgvItem.ColumnHeadersDefaultCellStyle.BackColor = System.Drawing.Color.SteelBlue
         DgvItem.ColumnHeadersDefaultCellStyle.ForeColor = System.Drawing.Color.White
-        ' Sel is added after binding, so the grid gets a column for it. Because it has a default
+        ' Sel is added before binding, so the grid gets a column for it. Because it has a default
         ' of True, the rows start ticked. On a table that already has Sel the add throws, and the
         ' empty Catch swallows that, so ClearFlex can be called again on the same table.
         Try
@@ -63,6 +62,7 @@ Public Class JobImportOutward
             Dt.Columns.Add(col)
         Catch ex As Exception
         End Try
+        DgvItem.DataSource = Dt
 
         For Each Ctr As DataGridViewColumn In DgvItem.Columns
             Ctr.SortMode = DataGridViewColumnSortMode.NotSortable
@@ -292,6 +292,7 @@ Public Class JobImportOutward
         Dim dtCmp As New DataTable
 
         Application.DoEvents()
+        rptDoc.Dispose() : r.Dispose()
     End Sub
     Private Sub cmdExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnexit.Click
         Me.Close()
@@ -339,9 +340,11 @@ Public Class JobImportOutward
 
     Private Sub DgvItem_MouseClick(sender As Object, e As MouseEventArgs) Handles DgvItem.MouseClick
         If DgvItem.CurrentRow Is Nothing Then Exit Sub
+        Dim hit As DataGridView.HitTestInfo = DgvItem.HitTest(e.X, e.Y)
+        If hit.Type <> DataGridViewHitTestType.Cell OrElse hit.RowIndex <> DgvItem.CurrentRow.Index OrElse DgvItem.Columns(hit.ColumnIndex).Name <> "Sel" Then Exit Sub
         ' The grid is ReadOnly, so its check box cells never toggle on their own, and this handler
-        ' is the only way to flip one row. It fires on any click in the grid and flips the current
-        ' row, even when the click was not on the Sel cell.
+        ' is the only way to flip one row. It fires on any click in the grid but flips the current
+        ' row only when the click was on its Sel cell.
         If DgvItem.Rows(DgvItem.CurrentRow.Index).Cells("Sel").Value = True Then
             DgvItem.Rows(DgvItem.CurrentRow.Index).Cells("Sel").Value = False
         Else
