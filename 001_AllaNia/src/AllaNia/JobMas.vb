@@ -25,9 +25,9 @@ Public Class JobMas
                 TxtJobCod.Text = JOBData.CJM_PMCOD
                 DtpLpoDt.Value = JOBData.CJM_LPODT
                 Txtqty.Text = JOBData.CJM_QTY
-                TxtRc_Validating(Me, Nothing)
-                TxtCucod_Validating(Me, Nothing)
-                TxtJobCod_Validating(Me, Nothing)
+                If Len(Trim(TxtRc.Text)) <> 0 Then TxtRc_Validating(Me, New System.ComponentModel.CancelEventArgs())
+                TxtCucod_Validating(Me, New System.ComponentModel.CancelEventArgs())
+                TxtJobCod_Validating(Me, New System.ComponentModel.CancelEventArgs())
                 TxtRate.Text = Trim(TransformN(JOBData.CJM_RATE, 12, m_IDecpos, True))
                 If JOBData.CJM_FLG <> "" Then
                     BtnSave.Enabled = False
@@ -205,6 +205,7 @@ Public Class JobMas
             m_Stockcheck = BRdata.StockCheck
             BtnAdd_Click(Me, e)
         Catch
+            If e IsNot Nothing Then e.Cancel = True
         End Try
 
     End Sub
@@ -360,6 +361,7 @@ Public Class JobMas
                 e.Cancel = True
             End If
         Catch ex As Exception
+            e.Cancel = True
         End Try
 
     End Sub
