@@ -17,6 +17,7 @@ Public Class JobRegister
     Dim BrdataFn As New ClassBrmasFn
     Dim Crow As Integer
     Dim LedCode As String
+    Dim LedID As Double
     Dim Ledflg As Boolean
     Dim M_Dt As New DataTable
     Dim Mrow As Integer
@@ -137,6 +138,7 @@ Public Class JobRegister
                 Me.GridView1.Columns("Flg").Visible = False
                 Me.GridView1.Columns("NOS").Visible = False
                 Me.GridView1.Columns("EnteredBy").Visible = False
+                Me.GridView1.GroupSummary.Clear()
                 Dim AMItem As New DevExpress.XtraGrid.GridGroupSummaryItem
                 AMItem.FieldName = "Amount" : AMItem.SummaryType = DevExpress.Data.SummaryItemType.Sum
                 AMItem.ShowInGroupColumnFooter = Me.GridView1.Columns("Amount") : AMItem.DisplayFormat = "{0:n" + m_IDecpos.ToString + "}"
@@ -175,7 +177,7 @@ Public Class JobRegister
 
 
         If Ledflg = True Then
-            Call Get_ledger(Trim(LedCode))
+            Call Get_ledger(LedID)
             Me.BtnOk.Enabled = True
         Else
             Call Load_Details()
@@ -204,7 +206,7 @@ Public Class JobRegister
             End If
             LblBc.Text = Brdata.Brnm
         Catch ex As Exception
-
+            e.Cancel = True
         End Try
     End Sub
 
@@ -306,6 +308,7 @@ Public Class JobRegister
         Dim iRow As Integer
 
         Ledflg = True
+        LedID = code
 
         ' Qty is the stored quantity divided by the pack size and rounded to 3 places. For
         ' example, 24 with a pack of 12 gives 2.
