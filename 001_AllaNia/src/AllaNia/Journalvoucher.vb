@@ -238,6 +238,7 @@ Public Class Journalvoucher
             ClearAll()
             Txtvou.Focus()
         Catch
+            CmdSave.Enabled = True
         End Try
     End Sub
 #End Region
@@ -320,6 +321,7 @@ Public Class Journalvoucher
             RctDataFn.AddJv(RctData, RctData.Det, DbService1)
         Catch
             MsgBox(Err.Description)
+            Throw
         End Try
     End Sub
 #End Region
@@ -528,6 +530,7 @@ Public Class Journalvoucher
             RctDataFn.GetJv(Val(Txtvou.Text), RctData, SpDt, DbService1)
             If Not RctData.VouExists Then
                 Editing = False
+                CmdSave.Enabled = m_JvRight
             Else
                 ' When the user is tied to a branch, vouchers of other branches cannot be opened.
                 If Len(Trim(m_BranchCode)) Then
@@ -699,7 +702,7 @@ Public Class Journalvoucher
             ProfitDataFn.Get_Profit(Trim(RnullS(KtFlex1.get_TextMatrix(KtFlex1.Row, 9))), Profitdata, DbService1)
             If Not Profitdata.PrExists Then
                 If Len(Trim(RnullS(KtFlex1.get_TextMatrix(KtFlex1.Row, 9)))) Then
-                    LblError.Text = Trim(RnullS(KtFlex1.get_TextMatrix(KtFlex1.Row, 1)))
+                    LblError.Text = Trim(RnullS(KtFlex1.get_TextMatrix(KtFlex1.Row, 9)))
                     m_SrchPROFIT(LblError)
                     KtFlex1.CtlText = LblError.Text
                     KtFlex1.set_TextMatrix(KtFlex1.Row, 9, LblError.Text)
@@ -1088,7 +1091,7 @@ NextBill:   Next
                     Try
                         ' A failing row is reported and the loop continues with the remaining
                         ' bills.
-                        RctDataFn.AddHashcol("05", Val(Txtvou.Text), ComputerName(), slno, RnullS(r.Cells("billno").Value), CDate(r.Cells("billdt").Value), rnull(r.Cells("adjamt").Value), rnull(r.Cells("disamt").Value), 0, 0, Code, Hc, RnullS(r.Cells("avtyp").Value), rnull(r.Cells("avno").Value), rnull(r.Cells("asn").Value), Acid, Val(TxtBc.Tag), DbService1)
+                        RctDataFn.AddHashcol("05", Val(Txtvou.Text), ComputerName(), slno, RnullS(r.Cells("billno").Value), Date.ParseExact(RnullS(r.Cells("billdt").Value), "dd/MM/yyyy", System.Globalization.CultureInfo.CurrentCulture), rnull(r.Cells("adjamt").Value), rnull(r.Cells("disamt").Value), 0, 0, Code, Hc, RnullS(r.Cells("avtyp").Value), rnull(r.Cells("avno").Value), rnull(r.Cells("asn").Value), Acid, Val(TxtBc.Tag), DbService1)
                     Catch
                         MessageBox.Show(Err.Description)
                     End Try
