@@ -76,9 +76,9 @@ Partial Public Class LPONEW
             End If
             Calc_Total()
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
-        ' This is a separate Try so the wait form is closed even when loading the grid throws,
-        ' because the first Try discards its exception.
+        ' This is a separate Try so the wait form is closed even when loading the grid throws.
         Try
             SplashScreenManager.CloseDefaultWaitForm()
         Catch ex As Exception
@@ -130,6 +130,7 @@ Partial Public Class LPONEW
             Next
 
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
         ' This is a separate Try so the splash screen is closed even if filling the grid fails
         ' part way.
@@ -257,11 +258,11 @@ Partial Public Class LPONEW
         Calc_Total()
         If Setdata() Then
             Me.RctdataFn.AddTLPO(RctData)
+            ' From here the screen is treated as an existing order, showing the voucher number held in
+            ' RctData.
+            Editing = True
+            txtVouNo.Text = RctData.Trhvn
         End If
-        ' From here the screen is treated as an existing order, showing the voucher number held in
-        ' RctData.
-        Editing = True
-        txtVouNo.Text = RctData.Trhvn
     End Sub
 
 End Class
