@@ -83,7 +83,7 @@ Partial Public Class LPONEW
             Call BrdataFn.GetBrmas(txtBranch.Text, Brdata, Srv)
         End If
         ' Fills LblBranch for the branch chosen above.
-        Call txtBranch_Validating(Me, Nothing)
+        Call txtBranch_Validating(Me, New System.ComponentModel.CancelEventArgs())
         ' The ADMIN login always counts as an existing user.
         If m_LogedinUser = "ADMIN" Then Userdata.UsrExists = True
         Lms1dtf = DateAdd(DateInterval.Month, -1, DtpBdt.Value)
@@ -293,6 +293,8 @@ Partial Public Class LPONEW
         rptdoc.SetParameterValue("Phone", Phoneno)
         ' Prints nos copies, uncollated, pages 1 to 999.
         rptdoc.PrintToPrinter(nos, False, 1, 999)
+        rptdoc.Close()
+        rptdoc.Dispose()
         Exit Sub
     End Sub
     Private Sub DgvPend_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles DgvPend.CellContentClick
@@ -405,8 +407,9 @@ Partial Public Class LPONEW
         ' Approval is refused when the net total is zero.
         If Val(LblNet.Text) = 0 Then MsgBox("No order entered") : Exit Sub
         If MsgBox("Update", MsgBoxStyle.DefaultButton2 + MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
-            ' The order is printed and the screen cleared whether or not Setdata returned True.
-            If Setdata() = True Then RctdataFn.updLPO(RctData)
+            ' The order is printed and the screen cleared only when Setdata returned True.
+            If Setdata() = False Then Exit Sub
+            RctdataFn.updLPO(RctData)
             View_LPO(RctData.LPONo)
             ClearAll()
             Call Get_Pending()
