@@ -65,13 +65,13 @@ Public Class Ledger
     End Sub
     Private Sub SpRct_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyCode = Keys.F5 Then
-            ' Zflg holds the grid row a voucher was opened from, and zero also means nothing to
-            ' restore. So F5 does nothing after a voucher opened from the first row. Otherwise it
-            ' rebuilds the ledger and puts the cursor back on that row.
-            If Zflg <> 0 Then
+            ' Zflg holds the grid row a voucher was opened from, or -1 when there is nothing to
+            ' restore. When a row is held, F5 rebuilds the ledger and puts the cursor back on that
+            ' row.
+            If Zflg >= 0 Then
                 CmdDown_Click(Me, e)
                 RptView.CurrentCell = RptView.Rows(Zflg).Cells(1)
-                Zflg = 0
+                Zflg = -1
             End If
         End If
         If e.KeyCode = Keys.Escape Then
@@ -130,7 +130,7 @@ Public Class Ledger
         ' The service address is replaced at load, so the URL set in the designer is only a
         ' default.
         DbService1.Url = m_URL
-        Zflg = 0
+        Zflg = -1
         ' Defaults are applied only when no account code is already filled in when the form loads.
         If Len(Trim(TxtCode.Text)) = 0 Then
             txtBc.Text = m_DefaultBranch
@@ -330,11 +330,11 @@ Public Class Ledger
             ' Validation is skipped while the date pickers or branch box have focus, so those
             ' fields can be changed before a valid account is entered.
             If ActiveControl Is MskDtf Or ActiveControl Is MskDtt Or ActiveControl Is txtBc Then Exit Sub
-            ' Suggestions are expected to carry the account code after the first "|". Without a
-            ' "|", ld(1) throws, the handler swallows it, and the text stays as typed with no
-            ' lookup.
+            ' Suggestions are expected to carry the account code after the first "|". Blank text
+            ' passes; without a "|", the text stays as typed and is looked up as it stands.
+            If Len(Trim(TxtCode.Text)) = 0 Then Exit Sub
             ld = Split(TxtCode.Text, "|", , vbBinaryCompare)
-            TxtCode.Text = ld(1)
+            If UBound(ld) >= 1 Then TxtCode.Text = ld(1)
             AcdataFn.GetAcmas(TxtCode.Text, Acdata, DbService1)
             If Acdata.AcExists = False Then
                 e.Cancel = True
@@ -519,13 +519,13 @@ Public Class Ledger
         Pdat = Dtf
         Tpay = 0
         Trct = 0
-        m_Dt.Clear()
+        dtTdeb.Clear()
         ' The ledger call runs before fvGetLEDGERCRY and its result is discarded; only the second
         ' call's first table reaches the report, so keep this order.
         reportDs = DbService1.fvGetLEDGERNEW(m_Constring, Dtft, Dttt, txtBc.Text, TxtCode.Text, TxtCode.Text, "C")
         reportDs = Nothing
         reportDs = DbService1.fvGetLEDGERCRY(m_Constring, "Kts_Kluster", "Stk_321")
-        m_Dt = reportDs.Tables(0)
+        dtTdeb = reportDs.Tables(0)
 
 
         Vw = New Rpt_Viewer
@@ -534,7 +534,7 @@ Public Class Ledger
         ' The report file is read from the Reports folder under the startup path. The parameter
         ' names below must match those defined in it.
         myReportDocument.Load(Application.StartupPath & "\Reports\ledger.rpt")
-        myReportDocument.SetDataSource(m_Dt)
+        myReportDocument.SetDataSource(dtTdeb)
         '------------------------------------------------------------------------
         'Set values for parameters
         '------------------------------------------------------------------------
