@@ -39,9 +39,15 @@ Public Class LedgerClosing
         Else
             If MsgBox("Confirm", MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2) <> MsgBoxResult.Yes Then Exit Sub
             Me.Cursor = Cursors.WaitCursor
-            Patch()
-            DbService1.Url = m_URL
-            DbService1.LEDGERCLOSING(m_Constring, Format(Me.MskDtt.Value, "yyyy/MM/dd"), "ServiceUser", "YOUR_CLOSING_KEY")
+            Try
+                Patch()
+                DbService1.Url = m_URL
+                DbService1.LEDGERCLOSING(m_Constring, Me.MskDtt.Value.ToString("yyyy/MM/dd", System.Globalization.CultureInfo.InvariantCulture), "ServiceUser", "YOUR_CLOSING_KEY")
+            Catch exp As Exception
+                Me.Cursor = Cursors.Default
+                MessageBox.Show(exp.Message)
+                Exit Sub
+            End Try
             Me.Cursor = Cursors.Default
             MsgBox("Over")
             Me.Close()
