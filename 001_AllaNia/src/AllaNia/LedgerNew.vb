@@ -9,6 +9,7 @@ Imports DevExpress.XtraPrinting
 Imports DevExpress.XtraEditors
 Imports DevExpress.XtraGrid.Columns
 Imports DevExpress.Utils
+Imports System.Text.RegularExpressions
 Namespace allaNia
 ''' <summary>
 ''' Ledger screen for one account over a date range, business unit and branch. Saved column layouts
@@ -155,7 +156,7 @@ Public Class LedgerNew
 
     ''' <summary>
     ''' Reloads the report format list for "LEDGER". Any error is swallowed, so the list can end up
-    ''' empty or partial.
+    ''' partial, but "Z-Default Format" is still added and selected.
     ''' </summary>
     Private Sub Get_report()
         Try
@@ -171,6 +172,8 @@ Public Class LedgerNew
             Me.CmbRpt.Items.Add("Z-Default Format")
             Me.CmbRpt.SelectedIndex = 0
         Catch ex As Exception
+            If Not Me.CmbRpt.Items.Contains("Z-Default Format") Then Me.CmbRpt.Items.Add("Z-Default Format")
+            Me.CmbRpt.SelectedItem = "Z-Default Format"
         End Try
     End Sub
 
@@ -210,8 +213,8 @@ Public Class LedgerNew
             End If
         End If
         Me.TxtUnit.Text = m_unit
-        ' Runs once at load to fill LblUnit for m_unit. It is called without event arguments.
-        TxtUnit_Validating(Me, Nothing)
+        ' Runs once at load to fill LblUnit for m_unit. It is called with fresh event arguments.
+        TxtUnit_Validating(Me, New System.ComponentModel.CancelEventArgs())
 
         BrdataFn.GetBrmas(Me.txtBc.Text, Brdata, DbService1)
         Me.LblBc.Text = Brdata.Brnm
@@ -369,7 +372,8 @@ Public Class LedgerNew
             ' Returns focus to the row saved in Mrow, for example the row from which a voucher was
             ' last opened.
             GridView1.FocusedRowHandle = Mrow
-            SendKeys.Send("{UP}")
+            Me.GridControl1.Focus()
+            SendKeys.SendWait("{UP}")
             GridView1.RefreshData()
             GridV()
         Catch ex As Exception
@@ -396,6 +400,11 @@ Public Class LedgerNew
     Private Sub btnexit_Click(sender As Object, e As EventArgs) Handles BtnClose.Click
         Me.Close()
         Me.Dispose()
+    End Sub
+
+    Private Sub LedgerNew_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        ' An account code refused by TxtCode_Validating does not keep the screen open.
+        e.Cancel = False
     End Sub
 
     Private Sub txtBc_KeyDown(sender As Object, e As KeyEventArgs) Handles txtBc.KeyDown
@@ -558,18 +567,18 @@ Public Class LedgerNew
             If e.IsForGroupRow = False Then
                 ' Column names lose "col" here, so "colDebit" becomes "Debit".
                 strGrp = "|" & Replace(e.Column.Name, "col", "") & "-"
-                GrpString = Replace(GrpString, strGrp, "")
+                GrpString = Regex.Replace(If(GrpString, ""), Regex.Escape(strGrp) & "\d+", "")
             End If
             If e.IsForGroupRow = True Then
                 ' Each entry is removed before it is appended, so a grouped column appears in
                 ' GrpString only once, with its current GroupIndex.
                 If e.Column.UnboundType <> DevExpress.Data.UnboundColumnType.Bound Then
                     strGrp = "|" & Replace(e.Column.FieldName, "col", "") & "-" & e.Column.GroupIndex
-                    GrpString = Replace(GrpString, strGrp, "")
+                    GrpString = Regex.Replace(If(GrpString, ""), Regex.Escape("|" & Replace(e.Column.FieldName, "col", "") & "-") & "\d+", "")
                     GrpString = GrpString & strGrp
                 Else
                     strGrp = "|" & Replace(e.Column.Name, "col", "") & "-" & e.Column.GroupIndex
-                    GrpString = Replace(GrpString, strGrp, "")
+                    GrpString = Regex.Replace(If(GrpString, ""), Regex.Escape("|" & Replace(e.Column.Name, "col", "") & "-") & "\d+", "")
                     GrpString = GrpString & strGrp
                 End If
             End If
@@ -641,7 +650,7 @@ Public Class LedgerNew
         Me.SaveFileDialog1.FileName = "DAYBOOK"
         If CmbExport.SelectedIndex = 0 Then
             Me.SaveFileDialog1.DefaultExt = "xlsx"
-            Me.SaveFileDialog1.ShowDialog()
+            If Me.SaveFileDialog1.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
             Stp = Me.SaveFileDialog1.FileName
             If Schflg = True Then
                 Me.SchView.ExportToXlsx(Stp)
@@ -654,7 +663,7 @@ Public Class LedgerNew
             End If
         ElseIf CmbExport.SelectedIndex = 1 Then
             Me.SaveFileDialog1.DefaultExt = "xls"
-            Me.SaveFileDialog1.ShowDialog()
+            If Me.SaveFileDialog1.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
             Stp = Me.SaveFileDialog1.FileName
             If Schflg = True Then
                 Me.SchView.ExportToXls(Stp)
@@ -667,7 +676,7 @@ Public Class LedgerNew
             End If
         ElseIf CmbExport.SelectedIndex = 2 Then
             Me.SaveFileDialog1.DefaultExt = "PDF"
-            Me.SaveFileDialog1.ShowDialog()
+            If Me.SaveFileDialog1.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
             Stp = Me.SaveFileDialog1.FileName
             If Schflg = True Then
                 Me.SchView.ExportToPdf(Stp)
@@ -680,7 +689,7 @@ Public Class LedgerNew
             End If
         ElseIf CmbExport.SelectedIndex = 3 Then
             Me.SaveFileDialog1.DefaultExt = "Docx"
-            Me.SaveFileDialog1.ShowDialog()
+            If Me.SaveFileDialog1.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
             Stp = Me.SaveFileDialog1.FileName
             If Schflg = True Then
                 Me.SchView.ExportToDocx(Stp)
@@ -693,7 +702,7 @@ Public Class LedgerNew
             End If
         ElseIf CmbExport.SelectedIndex = 4 Then
             Me.SaveFileDialog1.DefaultExt = "HTML"
-            Me.SaveFileDialog1.ShowDialog()
+            If Me.SaveFileDialog1.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
             Stp = Me.SaveFileDialog1.FileName
             If Schflg = True Then
                 Me.SchView.ExportToHtml(Stp)
@@ -706,7 +715,7 @@ Public Class LedgerNew
             End If
         ElseIf CmbExport.SelectedIndex = 5 Then
             Me.SaveFileDialog1.DefaultExt = "CSV"
-            Me.SaveFileDialog1.ShowDialog()
+            If Me.SaveFileDialog1.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
             Stp = Me.SaveFileDialog1.FileName
             If Schflg = True Then
                 Me.SchView.ExportToCsv(Stp)
@@ -719,7 +728,7 @@ Public Class LedgerNew
             End If
         ElseIf CmbExport.SelectedIndex = 6 Then
             Me.SaveFileDialog1.DefaultExt = "RTF"
-            Me.SaveFileDialog1.ShowDialog()
+            If Me.SaveFileDialog1.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
             Stp = Me.SaveFileDialog1.FileName
             If Schflg = True Then
                 Me.SchView.ExportToRtf(Stp)
@@ -732,7 +741,7 @@ Public Class LedgerNew
             End If
         ElseIf CmbExport.SelectedIndex = 7 Then
             Me.SaveFileDialog1.DefaultExt = "MHT"
-            Me.SaveFileDialog1.ShowDialog()
+            If Me.SaveFileDialog1.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
             Stp = Me.SaveFileDialog1.FileName
             If Schflg = True Then
                 Me.SchView.ExportToMht(Stp)
@@ -745,7 +754,7 @@ Public Class LedgerNew
             End If
         ElseIf CmbExport.SelectedIndex = 8 Then
             Me.SaveFileDialog1.DefaultExt = "TXT"
-            Me.SaveFileDialog1.ShowDialog()
+            If Me.SaveFileDialog1.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
             Stp = Me.SaveFileDialog1.FileName
             If Schflg = True Then
                 Me.SchView.ExportToText(Stp)
@@ -777,17 +786,18 @@ Public Class LedgerNew
 
     Private Sub TxtCode_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles TxtCode.Validating
         Try
-            ' Moving to the dates or the branch skips validation, so those can be set before an
-            ' account is chosen.
-            If ActiveControl Is Me.MskDtf Or ActiveControl Is Me.MskDtt Or ActiveControl Is Me.txtBc Then
+            ' Moving to the dates, the branch or Close skips validation, so those can be set before
+            ' an account is chosen and the screen can be closed.
+            If ActiveControl Is Me.MskDtf Or ActiveControl Is Me.MskDtt Or ActiveControl Is Me.txtBc Or ActiveControl Is Me.BtnClose Then
                 Exit Sub
             End If
             Dim ts
             ' Everything after the first "|" up to the next one becomes the code, so "A|1001|B"
-            ' gives "1001". Text with no "|" throws here, the empty catch leaves the text as
-            ' typed, and the account is not checked.
+            ' gives "1001". Blank text passes, and text with no "|" is kept as typed and the
+            ' account is checked as it stands.
+            If Len(Trim(TxtCode.Text)) = 0 Then Exit Sub
             ts = Split(TxtCode.Text, "|")
-            Me.TxtCode.Text = ts(1)
+            If UBound(ts) >= 1 Then Me.TxtCode.Text = ts(1)
             AcdataFn.GetAcmas(Me.TxtCode.Text, Acdata, DbService1)
             If Acdata.AcExists = False Then
                 e.Cancel = True
@@ -826,6 +836,7 @@ Public Class LedgerNew
         End If
         If Trim(Acdata.Admail) = "" Then
             MsgBox("No mail Id is given for this account")
+            Exit Sub
         End If
         Dim pdf, rtf, mth, xls, xlsx As String
         Dim F1 As Boolean
