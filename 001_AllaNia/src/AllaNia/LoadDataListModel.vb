@@ -112,7 +112,7 @@ Public Class DispDtlsModel
     Public Property Nm As String
     Public Property Addr1 As String
     Public Property Addr2 As String
-    Public Property Loc As Integer
+    Public Property Loc As String
     Public Property Pin As String
     Public Property Stcd As String
 End Class
