@@ -45,8 +45,8 @@ Public Class LocReturn
         LocissData.Rc = Trim(TxtRc.Text)
         LocissData.Locno = Trim(TxtCrCode.Text)
         LocissData.Brcod = Trim(txtBranch.Text)
-        ' Tag is filled only by a successful TxtCrCode validation, so Locid reflects the last
-        ' location that was accepted.
+        ' Tag is filled only by a successful TxtCrCode validation and emptied by ClearAll, so
+        ' Locid reflects the last location accepted since the form was cleared.
         LocissData.Locid = Val(TxtCrCode.Tag)
         Return True
     End Function
@@ -55,6 +55,7 @@ Public Class LocReturn
         DtpOrdt.Value = Date.Today()
         LblNet.Text = ""
         TxtCrCode.Text = ""
+        TxtCrCode.Tag = ""
         LblCrcode.Text = ""
         TxtRc.Text = ""
         LblRc.Text = ""
@@ -84,7 +85,7 @@ Public Class LocReturn
 
     Private Sub SpRct_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
-            If MsgBox("Do You Want to Exit", vbQuestion + vbYesNo + vbDefaultButton2) = MsgBoxResult.Yes Then Me.Close() Else
+            Me.Close()
         ElseIf e.KeyCode = Keys.Enter Then
             ' Enter acts as Tab except on buttons and grids, where Enter keeps its own meaning.
             ' KeyPreview lets the form see the key first.
@@ -147,7 +148,8 @@ Public Class LocReturn
         If Len(Trim(TxtRc.Text)) = 0 Then MessageBox.Show("Salesman not entered") : TxtRc.Focus() : Exit Sub
         If Len(Trim(TxtCrCode.Text)) = 0 Then MessageBox.Show("Location not entered") : TxtCrCode.Focus() : Exit Sub
         If Not Setdata() Then Exit Sub
-        If LocissDataFn.Updatevanbillall(LocissData) = "OK" Then
+        Dim Res As String = LocissDataFn.Updatevanbillall(LocissData)
+        If Res = "OK" Then
             MsgBox("over")
             ClearAll() : ClearFlex() : TxtCrCode.Focus()
         Else
@@ -331,11 +333,12 @@ Public Class LocReturn
                 PCode = Trim(RnullS(dtrw!pm_cod))
                 Pname = Trim(RnullS(dtrw!pm_nm))
             Next
-            ' The last product is never followed by a code change, so it is written here. This
-            ' also runs when Dt has no rows, leaving one row with serial 1, a blank code and zero
-            ' quantities.
-            sn = sn + 1
-            M_Dt.Rows.Add(sn, PCode, Pname, TransformN(rctqty, 12, m_Iqtypos, True, ""), TransformN(saleqty, 12, m_Iqtypos, True, ""), TransformN(stkqty, 12, m_Iqtypos, True, ""))
+            ' The last product is never followed by a code change, so it is written here when
+            ' Dt has rows.
+            If Dt.Rows.Count > 0 Then
+                sn = sn + 1
+                M_Dt.Rows.Add(sn, PCode, Pname, TransformN(rctqty, 12, m_Iqtypos, True, ""), TransformN(saleqty, 12, m_Iqtypos, True, ""), TransformN(stkqty, 12, m_Iqtypos, True, ""))
+            End If
             DgvRpt.DataSource = M_Dt
             DgvRpt.EnableHeadersVisualStyles = False
             DgvRpt.ColumnHeadersDefaultCellStyle.BackColor = Color.SteelBlue
