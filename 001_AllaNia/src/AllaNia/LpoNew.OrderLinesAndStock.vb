@@ -168,7 +168,7 @@ Partial Public Class LPONEW
                 ' Splits stock into whole packs and loose units. For example, qty 25 with pack 10
                 ' gives 2 packs and 5 loose.
                 br = Int(rnull(drow("st_qty")) / IIf(rnull(drow("St_un")) = 0, 1, rnull(drow("st_un"))))
-                netamt = rnull(drow("st_qty")) - br * rnull(drow("st_un"))
+                netamt = rnull(drow("st_qty")) - br * IIf(rnull(drow("St_un")) = 0, 1, rnull(drow("st_un")))
                 Tqty = Tqty + br
                 Tloose = Tloose + netamt
                 DtRpt.Rows.Add(RnullS(drow("branch")), RnullS(drow("st_un")), TransformN(rnull(drow("st_srt")), 12, m_IDecpos, True), TransformN(br, 12, 0, True), TransformN(netamt, 12, 0, True))
