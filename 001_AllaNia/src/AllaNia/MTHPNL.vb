@@ -229,7 +229,7 @@ Public Class MTHPNL
         If Trim(RnullS(e.GetFieldValue(fieldCategoryName))) = "Gross Profit" Or Trim(RnullS(e.GetFieldValue(fieldCategoryName))) = "Net Profit" Then
             Me.fieldCategoryName.Appearance.Cell.BackColor = Color.Blue
             Me.fieldCategoryName.Appearance.Cell.FontStyleDelta = FontStyle.Bold
-            If rnull(e.GetFieldValue(fieldCLB)) < 0 Then
+            If rnull(e.Value) < 0 Then
                 e.Appearance.ForeColor = Color.Red
                 e.Appearance.FontStyleDelta = FontStyle.Bold
             Else
