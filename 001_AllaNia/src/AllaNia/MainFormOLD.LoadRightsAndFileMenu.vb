@@ -229,8 +229,11 @@ Partial Public Class MainFormOLD
                     Next
                 Next
             End If
-            ' Unlike the menus above, Job_Work items are not hidden first. A rights row can only
-            ' make an item visible, so items already visible in the designer stay visible.
+            ' Like the menus above, Job_Work items are hidden first. A rights row can only
+            ' make an item visible.
+            For c1 = 0 To Job_Work.DropDownItems.Count - 1
+                Job_Work.DropDownItems(c1).Visible = False
+            Next
             r = 0
             cdtbl = UserdataFn.GetUserRights(Module1.m_LogedinUser, "JobWork", "", Userdata, DbService1)
             If Userdata.UsrRightsexists = True Then
@@ -248,8 +251,11 @@ Partial Public Class MainFormOLD
             'DashBoard
 
             r = 0
-            ' DashBoard items are also not hidden first; only the rights rows below can change
-            ' their visibility.
+            ' DashBoard items are also hidden first; only the rights rows below can make
+            ' them visible.
+            For c1 = 0 To DashBoard.DropDownItems.Count - 1
+                DashBoard.DropDownItems(c1).Visible = False
+            Next
             cdtbl = UserdataFn.GetUserRights(Module1.m_LogedinUser, "DASHBOARD", "", Userdata, DbService1)
             If Userdata.UsrRightsexists = True Then
                 For Each cdr As DataRow In cdtbl.Rows
