@@ -301,7 +301,7 @@ Partial Public Class MainFormOLD
         If e.ClickedItem.Name = "Branchwise_Journal_Voucher_MDR" Then
             ' A voucher window opens only when ChkForm_Loaded returns False for the key passed.
             ' Otherwise the click does nothing.
-            If ChkForm_Loaded("DRNote") = False Then
+            If ChkForm_Loaded("BRanchJvDebitVoucher") = False Then
                 Dim M As New BRanchJvDebitVoucher
                 ' The right flag is set before Show. Show raises the form's Load, so code running
                 ' there already sees True. Nothing here resets the flag when the window closes.
@@ -313,7 +313,7 @@ Partial Public Class MainFormOLD
                 M.Show()
             End If
         ElseIf e.ClickedItem.Name = "Credit_Note" Then
-            If ChkForm_Loaded("DRNote") = False Then
+            If ChkForm_Loaded("CRNote") = False Then
                 Dim lform As New CRNote
                 m_RvRight = True
                 lform.MdiParent = Me
