@@ -92,10 +92,13 @@ Partial Public Class Mainform
 
     ''' <summary>
     ''' When m_maccheck is set, the server stamps this machine's logout time before the process
-    ''' ends. The handler then ends the whole application, so closing the main window always ends
-    ''' the program.
+    ''' ends. The handler then ends the whole application, so closing the main window ends the
+    ''' program unless a child form cancels its close.
     ''' </summary>
     Private Sub Mainform_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        If e.Cancel Then
+            Exit Sub
+        End If
         If m_maccheck = True Then
             Dim lobj As New allaNia.DBService.DBService
             Dim query As String
@@ -110,6 +113,12 @@ Partial Public Class Mainform
         End
 
     End Sub
+
+    Public Overrides Function ValidateChildren() As Boolean
+        ' Closing the main window asks the open screens through their own FormClosing; the boxes
+        ' on them are not checked again, so a blank or refused box does not cancel the close.
+        Return True
+    End Function
 
     Private Sub Mainform_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
 
