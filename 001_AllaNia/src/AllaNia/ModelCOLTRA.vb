@@ -117,7 +117,7 @@ Public Class ModelCOLTRA
             Gridv()
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
 
