@@ -373,7 +373,7 @@ Module ModuleSrch
         Dim Search As Search_FrmNew
 
         sQuery = "SELECT lm_nm,lm_mobile,lm_cod FROM loyaltymas with (nolock) "
-        sHead = "Name                                 |Code        "
+        sHead = "Name                                 |Mobile              |Code        "
 
         sColT(0) = "lm_nm"
         sColT(1) = "lm_mobile"
@@ -687,6 +687,7 @@ Module ModuleSrch
         ' The comma join lists only accounts that are referenced by pd_bnkid in pdcset. The code
         ' returned comes from pdcset, not acmas.
         sQuery = "SELECT ac_nm,ac_pl,pd_pdcincod FROM acmas with (nolock),pdcset with (nolock) where pd_bnkid=ac_id  "
+        If Len(Trim(Qr)) <> 0 Then sQuery = sQuery & " AND " & Qr
         sHead = "Description                     |Place              |Code        "
         sColT(0) = "ac_nm"
         sColT(1) = "ac_pl"
@@ -704,6 +705,7 @@ Module ModuleSrch
         Dim Search As Search_FrmNew
         ' Same join as the PDC-in search; only the code column, pd_pdcoutcod, differs.
         sQuery = "SELECT ac_nm,ac_pl,pd_pdcoutcod FROM acmas with (nolock),pdcset with (nolock) where pd_bnkid=ac_id  "
+        If Len(Trim(Qr)) <> 0 Then sQuery = sQuery & " AND " & Qr
         sHead = "Description                     |Place              |Code        "
         sColT(0) = "ac_nm"
         sColT(1) = "ac_pl"
