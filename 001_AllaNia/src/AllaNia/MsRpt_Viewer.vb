@@ -2,7 +2,7 @@ Namespace allaNia
 Public Class MSRpt_Viewer
 
     
-    Private Sub CrptV_Load(sender As System.Object, e As System.EventArgs) Handles CrptV.Load
+    Private Sub CrptV_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         Me.WindowState = FormWindowState.Maximized
     End Sub
 
