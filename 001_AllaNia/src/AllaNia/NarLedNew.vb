@@ -212,7 +212,7 @@ Public Class NarLedNew
         Next
         ' The Total row is marked by s_flg "*", which RowCellStyle highlights. Its s_vtyp and
         ' s_vou are blank, so it carries no voucher.
-        M_Dt.Rows.Add("Total", "", "", "", TransformN(Tpay, 13, m_IDecpos), TransformN(Trct, 13, m_IDecpos), "", "", "", "", "*")
+        M_Dt.Rows.Add("Total", "", "", "", TransformN(Tpay, 13, m_IDecpos), TransformN(Trct, 13, m_IDecpos), "", "", "", "", "", "*")
 
 
         GridView1.Columns.Clear()
@@ -423,6 +423,11 @@ Public Class NarLedNew
         Me.Dispose()
     End Sub
 
+    Private Sub NarLedNew_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        ' An account code refused by TxtCode_Validating does not keep the screen open.
+        e.Cancel = False
+    End Sub
+
     Private Sub GridView1_CustomColumnDisplayText(sender As Object, e As DevExpress.XtraGrid.Views.Base.CustomColumnDisplayTextEventArgs) Handles GridView1.CustomColumnDisplayText
         Try
             If e.Column.ToString = "Debit" Or e.Column.ToString = "Credit" Or e.Column.ToString = "Payment" Or e.Column.ToString = "Receipt" Then
@@ -489,7 +494,7 @@ Public Class NarLedNew
         SaveFileDialog1.FileName = "DAYBOOK"
         If CmbExport.SelectedIndex = 0 Then
             SaveFileDialog1.DefaultExt = "xlsx"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             FN = SaveFileDialog1.FileName
             If Schflg = True Then
                 SchView.ExportToXlsx(FN)
@@ -501,7 +506,7 @@ Public Class NarLedNew
 
         ElseIf CmbExport.SelectedIndex = 1 Then
             SaveFileDialog1.DefaultExt = "xls"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             FN = SaveFileDialog1.FileName
             If Schflg = True Then
                 SchView.ExportToXls(FN)
@@ -512,7 +517,7 @@ Public Class NarLedNew
             End If
         ElseIf CmbExport.SelectedIndex = 2 Then
             SaveFileDialog1.DefaultExt = "PDF"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             FN = SaveFileDialog1.FileName
             If Schflg = True Then
                 SchView.ExportToPdf(FN)
@@ -523,7 +528,7 @@ Public Class NarLedNew
             End If
         ElseIf CmbExport.SelectedIndex = 3 Then
             SaveFileDialog1.DefaultExt = "Docx"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             FN = SaveFileDialog1.FileName
             If Schflg = True Then
                 SchView.ExportToDocx(FN)
@@ -534,7 +539,7 @@ Public Class NarLedNew
             End If
         ElseIf CmbExport.SelectedIndex = 4 Then
             SaveFileDialog1.DefaultExt = "HTML"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             FN = SaveFileDialog1.FileName
             If Schflg = True Then
                 SchView.ExportToHtml(FN)
@@ -545,7 +550,7 @@ Public Class NarLedNew
             End If
         ElseIf CmbExport.SelectedIndex = 5 Then
             SaveFileDialog1.DefaultExt = "CSV"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             FN = SaveFileDialog1.FileName
             If Schflg = True Then
                 SchView.ExportToCsv(FN)
@@ -556,7 +561,7 @@ Public Class NarLedNew
             End If
         ElseIf CmbExport.SelectedIndex = 6 Then
             SaveFileDialog1.DefaultExt = "RTF"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             FN = SaveFileDialog1.FileName
             If Schflg = True Then
                 SchView.ExportToRtf(FN)
@@ -567,7 +572,7 @@ Public Class NarLedNew
             End If
         ElseIf CmbExport.SelectedIndex = 7 Then
             SaveFileDialog1.DefaultExt = "MHT"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             FN = SaveFileDialog1.FileName
             If Schflg = True Then
                 SchView.ExportToMht(FN)
@@ -578,7 +583,7 @@ Public Class NarLedNew
             End If
         ElseIf CmbExport.SelectedIndex = 8 Then
             SaveFileDialog1.DefaultExt = "TXT"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             FN = SaveFileDialog1.FileName
             If Schflg = True Then
                 SchView.ExportToText(FN)
@@ -603,15 +608,15 @@ Public Class NarLedNew
 
     Private Sub TxtCode_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles TxtCode.Validating
         Try
-            ' Moving to a date or branch field skips the account check, so those can be edited
-            ' with no valid code entered.
-            If ActiveControl Is MskDtf Or ActiveControl Is MskDtt Or ActiveControl Is txtBc Then Exit Sub
+            ' Moving to a date or branch field or to Close skips the account check, so those can
+            ' be used with no valid code entered.
+            If ActiveControl Is MskDtf Or ActiveControl Is MskDtt Or ActiveControl Is txtBc Or ActiveControl Is BtnClose Then Exit Sub
+            If Len(Trim(TxtCode.Text)) = 0 Then Exit Sub
             Dim Pos
             ' Takes the text after the first "|", as in the autocomplete entries. Text with no "|"
-            ' makes Pos(1) throw, and the Catch then leaves the text and label unchanged without
-            ' cancelling.
+            ' is checked as typed.
             Pos = Split(TxtCode.Text, "|")
-            TxtCode.Text = Pos(1)
+            If UBound(Pos) >= 1 Then TxtCode.Text = Pos(1)
             AcdataFn.GetAcmas(TxtCode.Text, Acdata, DbService1)
             ' An unknown code cancels, so focus stays in TxtCode.
             If Acdata.AcExists = False Then
