@@ -59,13 +59,13 @@ Public Class NarLedger
 
     Private Sub SpRct_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyCode = Keys.F5 Then
-            ' Zflg holds the grid row of the voucher last opened, and zero means there is nothing
+            ' Zflg holds the grid row of the voucher last opened, and minus one means there is nothing
             ' to return to. After the reload, the cursor goes back to that index on the VouNo
             ' cell, which assumes the service returns rows in the same order.
-            If Zflg <> 0 Then
+            If Zflg >= 0 Then
                 Call CmdDown_Click(Me, e)
                 RptView.CurrentCell = RptView.Rows.Item(CInt(Zflg)).Cells(1)
-                Zflg = 0
+                Zflg = -1
             End If
         End If
         If e.KeyCode = Keys.Escape Then
@@ -124,7 +124,7 @@ Public Class NarLedger
         RptView.Width = Me.Width - 15
         ' The runtime URL from m_URL replaces the one set in the designer.
         DbService1.Url = m_URL
-        Zflg = 0
+        Zflg = -1
         ' Defaults are set only when no code is already filled in, so a caller that fills TxtCode
         ' before showing the form keeps its own values.
         If Len(Trim(TxtCode.Text)) = 0 Then
@@ -279,10 +279,10 @@ Public Class NarLedger
                 RnullS(myrow("le_rn")), Proper(acme), TransformN(Pay, 13, m_IDecpos, True), TransformN(Rct, 13, m_IDecpos, True), _
                 RnullS(myrow("le_rem")), RnullS(myrow("na_nar")), RnullS(myrow("br_nm")), RnullS(myrow("le_vtyp")), RnullS(myrow("le_vn")))
             Next myrow
-            ' The total row passes eleven values, so s_flg is left empty for it as well as for the
-            ' data rows.
+            ' The total row passes twelve values, so s_flg holds "*" for it; the data rows pass
+            ' eleven, so s_flg is left empty for them.
             m_Dt.Rows.Add("Total", "", "", "", TransformN(Tpay, 13, m_IDecpos, True), _
-            TransformN(Trct, 13, m_IDecpos, True), "", "", "", "", "*")
+            TransformN(Trct, 13, m_IDecpos, True), "", "", "", "", "", "*")
             Call DisplayOrder()
             RptView.Focus()
         Catch ex As Exception
@@ -537,10 +537,10 @@ Public Class NarLedger
                         FindFlg = 1
                         Exit For
                     End If
-                    If FindFlg = 1 Then
-                        Exit For
-                    End If
                 Next
+                If FindFlg = 1 Then
+                    Exit For
+                End If
             Next
         Catch ex As Exception
         End Try
