@@ -101,8 +101,13 @@ Public Class OLDCancelledReport
         Dim dt As New DataTable
         FraInput.Height = 45
         BtnPrint.Enabled = False
-        View_Report()
-        BtnPrint.Enabled = True
+        Try
+            View_Report()
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        Finally
+            BtnPrint.Enabled = True
+        End Try
     End Sub
 
     Private Sub Get_Rpt(ByRef Ctl As ComboBox, ByVal Fl As String)
@@ -182,7 +187,9 @@ Public Class OLDCancelledReport
 
             LblBc.Text = Brdata.Brnm
         Catch ex As Exception
-
+            LblBc.Text = ""
+            e.Cancel = True
+            MsgBox(ex.Message)
         End Try
     End Sub
 
