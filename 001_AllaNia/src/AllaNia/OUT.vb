@@ -20,6 +20,7 @@ Public Class OUT
     Dim Pdat As Date
     Dim Clb As Double
     Dim Zflg As Double
+    Dim m_MailErr As Boolean
     Private m_Datatable As New DataTable
     Private m_ColSelected As Integer
     Private rowToSelect As DataGridViewRow
@@ -292,9 +293,9 @@ Public Class OUT
                     ' not zero.
                     If Tout <> 0 Then
                         Call Code_Total()
-                        Tout = 0
-                        Tamt = 0
                     End If
+                    Tout = 0
+                    Tamt = 0
                     Desc = Trim(RnullS(dataRow("ac_nm"))) + " " +
                         Trim(RnullS(dataRow("ac_pl")))
                     OBCode = Trim(RnullS(dataRow("ac_cod")))
@@ -546,7 +547,7 @@ Gstep:
                 Exit Sub
             End If
 
-            Call StringSearch(RptView, RptView.CurrentRow.Index + 1, Txtsrch)
+            Call StringSearch(RptView, If(RptView.CurrentRow Is Nothing, 0, RptView.CurrentRow.Index + 1), Txtsrch)
             Exit Sub
         End If
     End Sub
@@ -669,7 +670,7 @@ Gstep:
             Call MailOut(Trim(RnullS(dataRow("AC_COD"))))
             Dim EmailId As String
             EmailId = Trim(RnullS(dataRow("AD_MAIL")))
-            If Len(Trim(EmailId)) <> 0 Then
+            If Len(Trim(EmailId)) <> 0 AndAlso Not m_MailErr Then
                 Dim AttachType As String = ""
                 ' This is the file MailOut writes; Windows paths ignore case.
                 MailSend(m_sFirm, EmailId, "", "OUTSTANDING ", "Please find the attached Outstanding Bills", Application.StartupPath & "\MAIL\outstanding.pdf", "")
@@ -718,6 +719,7 @@ Gstep:
         doc.RecordSelectionFormula = Sfor
 
 
+        m_MailErr = False
         Try
             Dim destinationOptions As New CrystalDecisions.Shared.DiskFileDestinationOptions()
             Dim exportOptions As CrystalDecisions.Shared.ExportOptions
@@ -733,10 +735,12 @@ Gstep:
             End With
 
             doc.Export()
-            doc.Close()
 
         Catch ex As Exception
+            m_MailErr = True
             MsgBox(Err.Description)
+        Finally
+            doc.Close()
         End Try
 
     End Sub
