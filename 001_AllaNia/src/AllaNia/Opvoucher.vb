@@ -269,6 +269,7 @@ Public Class Opvoucher
 
         Catch
             MsgBox(Err.Description)
+            Throw
         End Try
 
 
@@ -624,7 +625,7 @@ Public Class Opvoucher
             ProfitDataFn.Get_Profit(Trim(RnullS(KtFlex1.get_TextMatrix(KtFlex1.Row, 9))), Profitdata, DbService1)
             If Not Profitdata.PrExists Then
                 If Len(Trim(RnullS(KtFlex1.get_TextMatrix(KtFlex1.Row, 9)))) Then
-                    LblError.Text = Trim(RnullS(KtFlex1.get_TextMatrix(KtFlex1.Row, 1)))
+                    LblError.Text = Trim(RnullS(KtFlex1.get_TextMatrix(KtFlex1.Row, 9)))
                     m_SrchPROFIT(LblError)
                     KtFlex1.CtlText = LblError.Text
                     KtFlex1.set_TextMatrix(KtFlex1.Row, 9, LblError.Text)
@@ -904,7 +905,7 @@ Skp:
 
     Private Sub ColGrid_CellMouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles ColGrid.CellMouseClick
 
-        If e.ColumnIndex = 9 Then
+        If e.ColumnIndex = 11 And e.RowIndex >= 0 Then
 
 
             If ColGrid.Rows.Item(e.RowIndex).Cells("Sel").Value = True Then
@@ -1092,6 +1093,8 @@ Skp:
 
             ColGrid.Tag = ""
         Catch
+            ColGrid.Tag = ""
+            MessageBox.Show(Err.Description)
         End Try
 
 
