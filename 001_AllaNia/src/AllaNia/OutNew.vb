@@ -711,7 +711,7 @@ Public Class OutNew
         Try
             If Not e.IsForGroupRow Then
                 Grpstring7 = "|" & Replace(e.Column.Name, "col", "") & "-"
-                Grpstring = Replace(Grpstring, Grpstring7, "")
+                Grpstring = System.Text.RegularExpressions.Regex.Replace(Grpstring, System.Text.RegularExpressions.Regex.Escape(Grpstring7) & "-?\d+", "")
             End If
             If e.IsForGroupRow Then
                 If e.Column.UnboundType <> DevExpress.Data.UnboundColumnType.Bound Then
@@ -793,7 +793,7 @@ Public Class OutNew
         ' LedFlg pick the schedule or ledger view over the main grid.
         If CmbExport.SelectedIndex = 0 Then
             SaveFileDialog1.DefaultExt = "xlsx"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             fname = SaveFileDialog1.FileName
             If Schflg Then
                 SchView.ExportToXlsx(fname)
@@ -808,7 +808,7 @@ Public Class OutNew
         End If
         If CmbExport.SelectedIndex = 1 Then
             SaveFileDialog1.DefaultExt = "xls"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             fname = SaveFileDialog1.FileName
             If Schflg Then
                 SchView.ExportToXls(fname)
@@ -822,7 +822,7 @@ Public Class OutNew
         End If
         If CmbExport.SelectedIndex = 2 Then
             SaveFileDialog1.DefaultExt = "PDF"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             fname = SaveFileDialog1.FileName
             If Schflg Then
                 SchView.ExportToPdf(fname)
@@ -836,7 +836,7 @@ Public Class OutNew
         End If
         If CmbExport.SelectedIndex = 3 Then
             SaveFileDialog1.DefaultExt = "Docx"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             fname = SaveFileDialog1.FileName
             If Schflg Then
                 SchView.ExportToDocx(fname)
@@ -850,7 +850,7 @@ Public Class OutNew
         End If
         If CmbExport.SelectedIndex = 4 Then
             SaveFileDialog1.DefaultExt = "HTML"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             fname = SaveFileDialog1.FileName
             If Schflg Then
                 SchView.ExportToHtml(fname)
@@ -864,7 +864,7 @@ Public Class OutNew
         End If
         If CmbExport.SelectedIndex = 5 Then
             SaveFileDialog1.DefaultExt = "CSV"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             fname = SaveFileDialog1.FileName
             If Schflg Then
                 SchView.ExportToCsv(fname)
@@ -878,7 +878,7 @@ Public Class OutNew
         End If
         If CmbExport.SelectedIndex = 6 Then
             SaveFileDialog1.DefaultExt = "RTF"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             fname = SaveFileDialog1.FileName
             If Schflg Then
                 SchView.ExportToRtf(fname)
@@ -892,7 +892,7 @@ Public Class OutNew
         End If
         If CmbExport.SelectedIndex = 7 Then
             SaveFileDialog1.DefaultExt = "MHT"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             fname = SaveFileDialog1.FileName
             If Schflg Then
                 SchView.ExportToMht(fname)
@@ -906,7 +906,7 @@ Public Class OutNew
         End If
         If CmbExport.SelectedIndex = 8 Then
             SaveFileDialog1.DefaultExt = "TXT"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             fname = SaveFileDialog1.FileName
             If Schflg Then
                 SchView.ExportToText(fname)
@@ -977,9 +977,8 @@ Public Class OutNew
     End Sub
 
     Private Sub BtnStatement_Click(sender As Object, e As EventArgs) Handles BtnStatement.Click
-        ' Under On Error Resume Next a failing step is skipped and the following steps still run,
-        ' including showing the viewer.
-        On Error Resume Next
+        ' A failing step stops the statement and shows the error instead of opening the viewer.
+        On Error GoTo ErrHandler
         FraSel.Visible = False
         Dim countc As Integer = 0
         Dim sw As New StringWriter()
@@ -1038,6 +1037,9 @@ Public Class OutNew
 
         rpt.CrptV.ReportSource = reportDoc
         rpt.Show()
+        Exit Sub
+ErrHandler:
+        MsgBox(Err.Description)
     End Sub
 
 
@@ -1052,6 +1054,10 @@ Public Class OutNew
 
     Private Sub BtnMail_Click(sender As Object, e As EventArgs) Handles BtnMail.Click
         If MsgBox("Do You Want to Send Mail", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2) = vbNo Then
+            Exit Sub
+        End If
+        If Len(Trim(TxtCode.Text)) = 0 Then
+            MsgBox("Select an account to mail")
             Exit Sub
         End If
         ' Acdata is filled only by TxtCode_Validating, so the address is that of the last account
