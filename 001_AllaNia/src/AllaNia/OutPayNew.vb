@@ -326,6 +326,7 @@ Public Class OutPayNew
         GridView1.OptionsPrint.AutoWidth = True
 
         ' Amount and Balance are summed in group and total footers. Days is averaged.
+        GridView1.GroupSummary.Clear()
         Dim groupSummary As GridGroupSummaryItem = New GridGroupSummaryItem
         groupSummary.FieldName = "Amount"
         groupSummary.SummaryType = DevExpress.Data.SummaryItemType.Sum
@@ -560,7 +561,7 @@ Public Class OutPayNew
         Try
             If e.IsForGroupRow = False Then
                 bf = "|" & Replace(e.Column.Name, "col", "") & "-"
-                GrpString = Replace(GrpString, bf, "")
+                If GrpString <> "" Then GrpString = System.Text.RegularExpressions.Regex.Replace(GrpString, System.Text.RegularExpressions.Regex.Escape(bf) & "-?\d+", "")
             End If
             If e.IsForGroupRow = True Then
                 If (e.Column.UnboundType <> DevExpress.Data.UnboundColumnType.Bound) Then
@@ -644,7 +645,7 @@ Public Class OutPayNew
         SaveFileDialog1.FileName = "DAYBOOK"
         If CmbExport.SelectedIndex = 0 Then
             SaveFileDialog1.DefaultExt = "xlsx"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             Filename = SaveFileDialog1.FileName
             ' SchView or LedView is exported when its flag is set, otherwise GridView1.
             If Schflg = True Then
@@ -656,7 +657,7 @@ Public Class OutPayNew
             End If
         ElseIf CmbExport.SelectedIndex = 1 Then
             SaveFileDialog1.DefaultExt = "xls"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             Filename = SaveFileDialog1.FileName
             If Schflg = True Then
                 SchView.ExportToXls(Filename)
@@ -667,7 +668,7 @@ Public Class OutPayNew
             End If
         ElseIf CmbExport.SelectedIndex = 2 Then
             SaveFileDialog1.DefaultExt = "PDF"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             Filename = SaveFileDialog1.FileName
             If Schflg = True Then
                 SchView.ExportToPdf(Filename)
@@ -678,7 +679,7 @@ Public Class OutPayNew
             End If
         ElseIf CmbExport.SelectedIndex = 3 Then
             SaveFileDialog1.DefaultExt = "Docx"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             Filename = SaveFileDialog1.FileName
             If Schflg = True Then
                 SchView.ExportToDocx(Filename)
@@ -689,7 +690,7 @@ Public Class OutPayNew
             End If
         ElseIf CmbExport.SelectedIndex = 4 Then
             SaveFileDialog1.DefaultExt = "HTML"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             Filename = SaveFileDialog1.FileName
             If Schflg = True Then
                 SchView.ExportToHtml(Filename)
@@ -702,7 +703,7 @@ Public Class OutPayNew
 
         ElseIf CmbExport.SelectedIndex = 5 Then
             SaveFileDialog1.DefaultExt = "CSV"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             Filename = SaveFileDialog1.FileName
             If Schflg = True Then
                 SchView.ExportToCsv(Filename)
@@ -715,7 +716,7 @@ Public Class OutPayNew
 
         ElseIf CmbExport.SelectedIndex = 6 Then
             SaveFileDialog1.DefaultExt = "RTF"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             Filename = SaveFileDialog1.FileName
             If Schflg = True Then
                 SchView.ExportToRtf(Filename)
@@ -726,7 +727,7 @@ Public Class OutPayNew
             End If
         ElseIf CmbExport.SelectedIndex = 7 Then
             SaveFileDialog1.DefaultExt = "MHT"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             Filename = SaveFileDialog1.FileName
             If Schflg = True Then
                 SchView.ExportToMht(Filename)
@@ -737,7 +738,7 @@ Public Class OutPayNew
             End If
         ElseIf CmbExport.SelectedIndex = 8 Then
             SaveFileDialog1.DefaultExt = "TXT"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             Filename = SaveFileDialog1.FileName
             If Schflg = True Then
                 SchView.ExportToText(Filename)
@@ -785,8 +786,9 @@ Public Class OutPayNew
     ''' </summary>
     Private Sub BtnMail_Click(sender As Object, e As EventArgs) Handles BtnMail.Click
         If MsgBox("Do You Want to Send Mail", MsgBoxStyle.DefaultButton2 + MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.No Then Exit Sub
-        If Trim(Acdata.Admail) = "" Then
+        If Trim(TxtCode.Text) = "" Or Trim(Acdata.Admail) = "" Then
             MsgBox("No mail Id is given for this account")
+            Exit Sub
         End If
         Dim attfile As String = "", fname As String = "", tempstr As String = ""
         Dim Heading As String, ds As New DataSet
