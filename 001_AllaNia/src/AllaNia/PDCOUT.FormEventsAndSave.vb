@@ -213,10 +213,15 @@ Partial Public Class PDCOUT
                     Exit Sub
                 End If
             End If
+            If Len(Trim(TxtCode.Text)) = 0 Then
+                MessageBox.Show("Code Blank ! Cannot Save")
+                Exit Sub
+            End If
             SaveData()
             ClearAll()
             Txtvou.Focus()
         Catch ex As Exception
+            MsgBox(Err.Description)
         End Try
     End Sub
 
@@ -316,8 +321,7 @@ Partial Public Class PDCOUT
             RctDataFn.AddPDCOUTVou(RctData, RctData.Det, DbService1)
 
         Catch ex As Exception
-            MsgBox(Err.Description)
-
+            Throw
         End Try
     End Sub
     Private Sub Fill_BillBack(ByVal slno As Integer, ByVal Code As String, ByVal Acid As Double)
@@ -341,6 +345,8 @@ Partial Public Class PDCOUT
             Next row
             ColGrid.Tag = ""
         Catch ex As Exception
+            ColGrid.Tag = ""
+            MessageBox.Show(Err.Description)
         End Try
     End Sub
     Private Sub ClearColgrid()
