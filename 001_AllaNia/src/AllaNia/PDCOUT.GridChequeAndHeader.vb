@@ -32,7 +32,7 @@ Partial Public Class PDCOUT
             ' sent to move on. Valid = False keeps the cursor in the cell.
             If Not Profitdata.PrExists Then
                 If Not Len(Trim(RnullS(KtFlex1.TextMatrix(KtFlex1.Row, 9)))) = 0 Then
-                    LblError.Text = Trim(RnullS(KtFlex1.TextMatrix(KtFlex1.Row, 1)))
+                    LblError.Text = Trim(RnullS(KtFlex1.TextMatrix(KtFlex1.Row, 9)))
                     m_SrchPROFIT(LblError)
                     KtFlex1.CtlText = LblError.Text
                     KtFlex1.TextMatrix(KtFlex1.Row, 9) = LblError.Text
