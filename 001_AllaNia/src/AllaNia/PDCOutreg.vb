@@ -33,6 +33,7 @@ Public Class PDCOutreg
     Dim Clb, Zflg As Double
     Dim Ccol, Srow, Scol, Lrow, Lcol As Integer
     Dim Ldt As New DataTable
+    Dim BoldFont As Font
 
     Public Sub Clearall()
         MskDtf.Value = Date.Today
@@ -208,6 +209,7 @@ Public Class PDCOutreg
             .ShowInGroupColumnFooter = Me.GridView1.Columns("LE_AMT")
             .DisplayFormat = "Total {0:n" + m_IDecpos.ToString + "}"
         End With
+        GridView1.GroupSummary.Clear()
         GridView1.GroupSummary.Add(bgroupSummary1)
 
         ' This is the grand total in the view footer, which the designer turns on with ShowFooter.
@@ -235,8 +237,13 @@ Public Class PDCOutreg
 
         ' Show stays disabled while the report loads.
         BtnOk.Enabled = False
-        Call Load_Details()
-        BtnOk.Enabled = True
+        Try
+            Call Load_Details()
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        Finally
+            BtnOk.Enabled = True
+        End Try
 
     End Sub
 
@@ -306,7 +313,7 @@ Public Class PDCOutreg
         Try
 
             ' A zero amount shows as a blank cell, but the value stays 0 for sums and exports.
-            If e.Column.ToString = "LE_AMT" Then
+            If e.Column.FieldName = "LE_AMT" Then
                 If rnull(e.Value) = 0 Then
                     e.DisplayText = ""
                 End If
@@ -353,7 +360,8 @@ Public Class PDCOutreg
             If St = "*" Then
                 e.Appearance.BackColor = Color.LightBlue
                 e.Appearance.ForeColor = Color.Black
-                e.Appearance.Font = New Font(e.Appearance.Font, FontStyle.Bold)
+                If BoldFont Is Nothing Then BoldFont = New Font(e.Appearance.Font, FontStyle.Bold)
+                e.Appearance.Font = BoldFont
             End If
 
         Catch ex As Exception
@@ -376,7 +384,7 @@ Public Class PDCOutreg
 
         If CmbExport.SelectedIndex = 0 Then
             SaveFileDialog1.DefaultExt = "xlsx"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
             filePath = SaveFileDialog1.FileName
             If Schflg Then
                 SchView.ExportToXlsx(filePath)
@@ -388,7 +396,7 @@ Public Class PDCOutreg
 
         ElseIf CmbExport.SelectedIndex = 1 Then
             SaveFileDialog1.DefaultExt = "xls"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
             filePath = SaveFileDialog1.FileName
             If Schflg Then
                 SchView.ExportToXls(filePath)
@@ -400,7 +408,7 @@ Public Class PDCOutreg
 
         ElseIf CmbExport.SelectedIndex = 2 Then
             SaveFileDialog1.DefaultExt = "PDF"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
             filePath = SaveFileDialog1.FileName
             If Schflg Then
                 SchView.ExportToPdf(filePath)
@@ -411,7 +419,7 @@ Public Class PDCOutreg
             End If
         ElseIf CmbExport.SelectedIndex = 3 Then
             SaveFileDialog1.DefaultExt = "Docx"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
             filePath = SaveFileDialog1.FileName
             If Schflg Then
                 SchView.ExportToDocx(filePath)
@@ -422,7 +430,7 @@ Public Class PDCOutreg
             End If
         ElseIf CmbExport.SelectedIndex = 4 Then
             SaveFileDialog1.DefaultExt = "HTML"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
             filePath = SaveFileDialog1.FileName
             If Schflg Then
                 SchView.ExportToHtml(filePath)
@@ -433,7 +441,7 @@ Public Class PDCOutreg
             End If
         ElseIf CmbExport.SelectedIndex = 5 Then
             SaveFileDialog1.DefaultExt = "CSV"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
             filePath = SaveFileDialog1.FileName
             If Schflg Then
                 SchView.ExportToCsv(filePath)
@@ -445,7 +453,7 @@ Public Class PDCOutreg
 
         ElseIf CmbExport.SelectedIndex = 6 Then
             SaveFileDialog1.DefaultExt = "RTF"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
             filePath = SaveFileDialog1.FileName
             If Schflg Then
                 SchView.ExportToRtf(filePath)
@@ -456,7 +464,7 @@ Public Class PDCOutreg
             End If
         ElseIf CmbExport.SelectedIndex = 7 Then
             SaveFileDialog1.DefaultExt = "MHT"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
             filePath = SaveFileDialog1.FileName
             If Schflg Then
                 SchView.ExportToMht(filePath)
@@ -467,7 +475,7 @@ Public Class PDCOutreg
             End If
         ElseIf CmbExport.SelectedIndex = 8 Then
             SaveFileDialog1.DefaultExt = "TXT"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
             filePath = SaveFileDialog1.FileName
             If Schflg Then
                 SchView.ExportToText(filePath)
