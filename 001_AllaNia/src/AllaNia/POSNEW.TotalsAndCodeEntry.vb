@@ -192,7 +192,7 @@ Partial Public Class POSNEW
 
         ElseIf e.KeyCode = Keys.F8 Then
             If DgvItem.Rows.Count > 0 Then
-                TxtEdQty.Text = rnull(DgvItem(3, DgvItem.CurrentRow.Index).Value)
+                TxtEdQty.Text = rnull(DgvItem(3, DgvItem.CurrentRow.Index).Value) / rnull(DgvItem(9, DgvItem.CurrentRow.Index).Value)
                 TxtEdRate.Text = rnull(DgvItem(4, DgvItem.CurrentRow.Index).Value)
                 LblEpmnm.Text = RnullS(DgvItem(2, DgvItem.CurrentRow.Index).Value)
                 If m_Editrights Or Val(TxtEdRate.Text) = 0 Then TxtEdRate.ReadOnly = False Else TxtEdRate.ReadOnly = True
