@@ -35,8 +35,8 @@ Partial Public Class POSNEW
                     ' barcode price.
                     If BtnUpdate.Tag = "Y" Then
                         ProData.CPM_SRT = Val(LblColtot.Tag)
-                    ElseIf Barcodedata.Barcodeexists And CShort(Barcodedata.CB_Rate) <> 0 Then
-                        ProData.CPM_SRT = CShort(Barcodedata.CB_Rate)
+                    ElseIf Barcodedata.Barcodeexists And CDbl(Barcodedata.CB_Rate) <> 0 Then
+                        ProData.CPM_SRT = CDbl(Barcodedata.CB_Rate)
                         ProData.CPM_UN = Barcodedata.CB_Pack
                         ' Quantity is counted in units, so a barcode pack multiplies it. For
                         ' example, 2 packs of 6 become 12.
@@ -71,20 +71,20 @@ Partial Public Class POSNEW
                             If ChangedRate <> 0 Then
                                 rate = ChangedRate
                             End If
-                            If Barcodedata.Barcodeexists And CShort(Barcodedata.CB_Rate) <> 0 Then
-                                rate = CShort(Barcodedata.CB_Rate)
+                            If Barcodedata.Barcodeexists And CDbl(Barcodedata.CB_Rate) <> 0 Then
+                                rate = CDbl(Barcodedata.CB_Rate)
                             End If
                             If ProData.CPM_SPLRATE <> 0 Then
                                 rate = ProData.CPM_SPLRATE
                                 ' A special rate is per unit, so with a barcode pack price it is
                                 ' scaled by the pack size. For example, special rate 5 with pack 6
                                 ' gives 30.
-                                If Barcodedata.Barcodeexists And CShort(Barcodedata.CB_Rate) <> 0 Then
+                                If Barcodedata.Barcodeexists And CDbl(Barcodedata.CB_Rate) <> 0 Then
                                     rate = rate * ProData.CPM_UN
                                 End If
                             End If
                             ' Single quotes in the description are stored as backticks.
-                            Dt.Rows.Add(Dt.Rows.Count, Trim(TxtPc.Text), Trim(Replace(LblPc.Text, "'", "`")), TransformN(Amt, 10, m_IDecpos), TransformN(rate, 10, m_IDecpos), TransformN(rnull(rw("ST_MRP")), 10, m_IDecpos), TransformN(0, 10, m_IDecpos), TransformN(rnull(ProData.Cpm_Tps), 6, 2), TransformN((rate * (Amt)), 10, m_IDecpos), ProData.CPM_UN, rnull(rw("ST_ID")), ProData.CPm_Inv, _
+                            Dt.Rows.Add(Dt.Rows.Count, Trim(TxtPc.Text), Trim(Replace(LblPc.Text, "'", "`")), TransformN(Amt, 10, m_IDecpos), TransformN(rate, 10, m_IDecpos), TransformN(rnull(rw("ST_MRP")), 10, m_IDecpos), TransformN(0, 10, m_IDecpos), TransformN(rnull(ProData.Cpm_Tps), 6, 2), TransformN((rate * (Amt)) / IIf(ProData.CPM_UN = 0, 1, ProData.CPM_UN), 10, m_IDecpos), ProData.CPM_UN, rnull(rw("ST_ID")), ProData.CPm_Inv, _
                                       0, 0, ProData.Cpm_Dept, ProData.CPM_INCL)
                             ' Line amount for the pole display, per pack unit. A pack of 0 is
                             ' treated as 1 to avoid dividing by zero. For example, rate 30, Amt 12
@@ -122,10 +122,10 @@ sdf:
                     Dim rate As Double = 0
                     If BtnUpdate.Tag = "Y" Then
                         ProData.CPM_SRT = Val(LblColtot.Tag)
-                    ElseIf Barcodedata.Barcodeexists And CShort(Barcodedata.CB_Rate) <> 0 Then
-                        ProData.CPM_SRT = CShort(Barcodedata.CB_Rate)
+                    ElseIf Barcodedata.Barcodeexists And CDbl(Barcodedata.CB_Rate) <> 0 Then
+                        ProData.CPM_SRT = CDbl(Barcodedata.CB_Rate)
                         ProData.CPM_UN = Barcodedata.CB_Pack
-                        Qty = Barcodedata.CB_Pack * (Qty)
+                        If ProData.CPm_Inv <> 0 Then Qty = Barcodedata.CB_Pack * (Qty)
                     End If
                     If rnull(ProData.CPM_SRT) = 0 Then
                         rate = 0
@@ -135,16 +135,16 @@ sdf:
                     If ChangedRate <> 0 Then
                         rate = ChangedRate
                     End If
-                    If Barcodedata.Barcodeexists And CShort(Barcodedata.CB_Rate) <> 0 Then
-                        rate = CShort(Barcodedata.CB_Rate)
+                    If Barcodedata.Barcodeexists And CDbl(Barcodedata.CB_Rate) <> 0 Then
+                        rate = CDbl(Barcodedata.CB_Rate)
                     End If
                     If ProData.CPM_SPLRATE <> 0 Then
                         rate = ProData.CPM_SPLRATE
-                        If Barcodedata.Barcodeexists And CShort(Barcodedata.CB_Rate) <> 0 Then
+                        If Barcodedata.Barcodeexists And CDbl(Barcodedata.CB_Rate) <> 0 Then
                             rate = rate * ProData.CPM_UN
                         End If
                     End If
-                    Dt.Rows.Add(Dt.Rows.Count, Trim(TxtPc.Text), Trim(Replace(LblPc.Text, "'", "`")), TransformN(Qty, 10, m_Iqtypos), TransformN(rate, 10, m_IDecpos), TransformN(rnull(ProData.CPM_MRP), 10, m_IDecpos), TransformN(0, 10, m_IDecpos), TransformN(rnull(ProData.Cpm_Tps), 6, 2), TransformN(((rnull(rate) * Qty) / ProData.CPM_UN), 10, m_IDecpos), ProData.CPM_UN, 0, ProData.CPm_Inv, _
+                    Dt.Rows.Add(Dt.Rows.Count, Trim(TxtPc.Text), Trim(Replace(LblPc.Text, "'", "`")), TransformN(Qty, 10, m_Iqtypos), TransformN(rate, 10, m_IDecpos), TransformN(rnull(ProData.CPM_MRP), 10, m_IDecpos), TransformN(0, 10, m_IDecpos), TransformN(rnull(ProData.Cpm_Tps), 6, 2), TransformN(((rnull(rate) * Qty) / IIf(ProData.CPM_UN = 0, 1, ProData.CPM_UN)), 10, m_IDecpos), ProData.CPM_UN, 0, ProData.CPm_Inv, _
                                  0, 0, ProData.Cpm_Dept, ProData.CPM_INCL)
                     addres = (rate * Qty) / IIf(ProData.CPM_UN = 0, 1, ProData.CPM_UN)
                     If rate = 0 Then
