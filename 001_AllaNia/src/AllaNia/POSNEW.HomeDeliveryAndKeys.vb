@@ -221,6 +221,14 @@ Partial Public Class POSNEW
     If e.KeyCode = Keys.Up Then DgvHd.Focus()
   End Sub
   Private Sub TxtSodQtyHd_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles TxtSodQtyHd.Validating
+    ' A focused keypad key means the cashier is still typing the quantity through the on-screen
+    ' keypad, so the line is added only when focus goes elsewhere.
+    If ActiveControl Is CmdOk Or ActiveControl Is CmdPoint Or ActiveControl Is Cmd0 Or ActiveControl Is Cmd00 Or
+       ActiveControl Is cmd1 Or ActiveControl Is Cmd2 Or ActiveControl Is Cmd3 Or
+       ActiveControl Is cmd4 Or ActiveControl Is Cmd5 Or ActiveControl Is Cmd6 Or ActiveControl Is Cmd7 Or ActiveControl Is cmd8 Or
+       ActiveControl Is cmd9 Or ActiveControl Is CmdClear Then
+      Exit Sub
+    End If
     LblSodAmtHd.Text = TransformN(Val(TxtSodRateHd.Text) * Val(TxtSodQtyHd.Text), 10, m_IDecpos)
     ' Leaving the quantity field commits the line to the grid.
     AddtoHDGrid()
@@ -265,9 +273,8 @@ Partial Public Class POSNEW
     Panelpaybuttons.Enabled = True
     PnlSub.Visible = True
     TxtPc.Enabled = True
-    ' ClearHDFlex replaces the grid's table here, so rows entered earlier are dropped and Paydet
-    ' holds only the card and credit rows added below.
-    ClearHDFlex()
+    ' The grid keeps the rows entered earlier, and the card and credit rows are added below, so
+    ' Paydet holds all of them.
     If Val(TxtCardPaidHd.Text) <> 0 Then
       ' Card money is posted as one line with code "C" and quantity 1; the entry field is emptied
       ' afterwards.
@@ -351,7 +358,7 @@ Partial Public Class POSNEW
   Private Sub BtnCost_Click(sender As System.Object, e As System.EventArgs) Handles BtnCashDisc.Click
 
 
-    Dim Cost As Double = InputBox("Cash Discount")
+    Dim Cost As Double = Val(InputBox("Cash Discount"))
     If Cost = 0 Or Val(Lblnet.Text) = 0 Then Exit Sub
     Dim row As DataGridViewRow
     Dim Maxc As Double = 0
@@ -365,13 +372,14 @@ Partial Public Class POSNEW
     End If
     ' Converts the entered amount into a percentage of net plus INPCASHDISCOUNTCALAMT. With net
     ' 1000, INPCASHDISCOUNTCALAMT 0 and 50 entered, every item row's TRD_DIS gets 5.
+    Dim CashAmt As Double = Cost
     Cost = Round((Cost / (Val(Lblnet.Text) + INPCASHDISCOUNTCALAMT)) * 100, m_IDecpos)
 
     For Each row In DgvItem.Rows
       row.Cells("TRD_DIS").Value = TransformN(Cost, 7, m_IDecpos)
     Next
 
-    INPCASHDISCOUNTCALAMT = Cost
+    INPCASHDISCOUNTCALAMT = CashAmt
     Calc_Total()
   End Sub
   ''' <summary>
