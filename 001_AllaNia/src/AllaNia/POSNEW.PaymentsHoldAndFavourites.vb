@@ -83,8 +83,8 @@ Partial Public Class POSNEW
 
         Hfil = ListHold.Text
         ListHold.Visible = False
-        ' Any error while loading or reading a node ends the loop with no message. Lines already
-        ' added stay in the grid.
+        ' Any error while loading or reading a node ends the loop and shows its message. Lines
+        ' already added stay in the grid.
         Try
             If Len(Trim(Hfil)) = 0 Then Exit Sub
             Docmas.Load(Application.StartupPath & "\hold\" & Hfil)
@@ -108,7 +108,7 @@ Partial Public Class POSNEW
                 End If
             Next
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
 
         Searchshown = False
@@ -387,6 +387,7 @@ Partial Public Class POSNEW
   Private Sub BtnEsc_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnLeft.Click
     ' Deleting is blocked while a line is being edited.
     If PanelEDIT.Visible Then Exit Sub
+    If DgvItem.CurrentRow Is Nothing Then Exit Sub
 
     ' The line name comes from column 2. The default button is No, so a stray Enter keeps the
     ' line.
@@ -462,10 +463,11 @@ Partial Public Class POSNEW
   Private Sub TxtCreditCodeHd_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtCreditCodeHd.Validating
     If ActiveControl Is BtncusrchHd Or ActiveControl Is BtnCreditHdExit Then Exit Sub
 
-    ' Same two-step lookup as the main credit code: mobile first, then account code. Here the
-    ' typed text is kept as entered.
+    ' Same two-step lookup as the main credit code: mobile first, then account code. On a mobile
+    ' match the box is rewritten with the account code.
     CusdataFn.GetAcmasMOBILE(Trim(TxtCreditCodeHd.Text), Cusdata, Srv)
     If Cusdata.AcExists Then
+      TxtCreditCodeHd.Text = Cusdata.Accod
       LblCreditcodeHd.Text = Cusdata.Cunm
     Else
       CusdataFn.GetAcmas(Trim(TxtCreditCodeHd.Text), Cusdata, Srv)
