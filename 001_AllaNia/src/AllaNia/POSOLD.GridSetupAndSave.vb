@@ -189,7 +189,7 @@ Partial Public Class POSOLD
                 .Item("TRD_SRT").Visible = False
 
             End If
-            .Item("TRD_SRT").ReadOnly = True
+            If Not m_Editrights Then .Item("TRD_SRT").ReadOnly = True
 
             .Item("TRD_MRP").Width = 79
             .Item("TRD_MRP").HeaderText = "M.R.P"
