@@ -147,7 +147,6 @@ Partial Public Class POSOLD
             Display.Show()
             Return
         End If
-        NoPoleDisp = False
         If NoPoleDisp = True Then
             Return
         End If
@@ -211,7 +210,7 @@ Partial Public Class POSOLD
         Else
 
             mdata(0) = mdataArr
-            Mscomm1.Write(mdata(0))
+            Mscomm1.Write(mdata, 0, 1)
         End If
     End Function
 
@@ -469,7 +468,7 @@ Partial Public Class POSOLD
 
 
         Next
-        LblColtotHd.Text = TransformN((PayTot + Val(TxtCashPaidHd.Text)), 12, m_IDecpos, True)
+        LblColtotHd.Text = TransformN((PayTot + Val(TxtCashPaidHd.Text) + Val(TxtCreditAmtHd.Text) + Val(TxtCardPaidHd.Text)), 12, m_IDecpos, True)
         ' The Hd balance subtracts pay rows, cash, credit and card from LblHdAmount. The cash-row
         ' cap above works the same way as in Calc_PayTotal.
         LblBalancetopayHd.Text = TransformN((Val(LblHdAmount.Text) - (PayTot + Val(TxtCashPaidHd.Text) + Val(TxtCreditAmtHd.Text) + Val(TxtCardPaidHd.Text))), 12, m_IDecpos, True)
