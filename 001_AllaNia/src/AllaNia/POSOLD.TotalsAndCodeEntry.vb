@@ -412,7 +412,7 @@ Partial Public Class POSOLD
                             If Barcodedata.Barcodeexists = True And (Barcodedata.CB_Rate = 0) = False Then
                                 ProData.CPM_SRT = Barcodedata.CB_Rate
                                 ProData.CPM_UN = Barcodedata.CB_Pack
-                                Qty = Barcodedata.CB_Pack * Qty
+                                If ProData.CPm_Inv <> 0 Then Qty = Barcodedata.CB_Pack * Qty
                             End If
                         End If
 
