@@ -9,7 +9,7 @@ Partial Public Class POSOLD
     Private Sub AddtoGridOLD(ByVal Slno As Integer)
         Dim tmprate As Double
         Dim Dta As New DataTable
-        Dim BilAmt, Usestock As Double
+        Dim BilAmt, Usestock, UsedQty As Double
 
         ' A blank code adds nothing and skips the total, display and focus steps below.
         If Len(Trim(TxtPc.Text)) = 0 Then Exit Sub
@@ -82,9 +82,10 @@ MRT:
                         TransformN(tmprate, 10, m_IDecpos, True, ""), TransformN(rnull(Record("ST_MRP")), 10, m_IDecpos, True, ""),
                         TransformN(0, 10, m_IDecpos, True, ""), TransformN(rnull(ProData.Cpm_Tps), 6, 2, True, ""),
                         TransformN(tmprate * Usestock, 10, m_IDecpos, True, ""), ProData.CPM_UN, rnull(Record("ST_ID")), ProData.CPm_Inv, 0, 0, ProData.Cpm_Dept, rnull(Record("ST_NRT")))
-                        ' Only the last batch's amount is kept, and this is what the pole display
-                        ' shows.
-                        BilAmt = tmprate * Usestock
+                        ' The amounts and quantities of all batches used are summed for the pole
+                        ' display.
+                        BilAmt = BilAmt + tmprate * Usestock
+                        UsedQty = UsedQty + Usestock
 
                     Next
                 Else
@@ -123,9 +124,9 @@ Wrt:
         Calc_Total()
         ' Reset so the next scan does not reopen the batch picker until Showstock sets it again.
         Multirate = False
-        ' After the batch loop has used all the stock, Qty is 0, so the last batch's quantity is
-        ' sent.
-        If m_Wsport = "F" Then Display.Addtogrid(Dt.Rows.Count, LblPc.Text, "", IIf(Qty = 0, Usestock, Qty), BilAmt, "")
+        ' After the batch loop has used all the stock, Qty is 0, so the total quantity of all
+        ' batches used is sent.
+        If m_Wsport = "F" Then Display.Addtogrid(Dt.Rows.Count, LblPc.Text, "", IIf(Qty = 0, UsedQty, Qty), BilAmt, "")
         ' The name is padded with dots and cut to 11 characters. Example: "SOAP" becomes
         ' "SOAP.......".
         PoleDisplay(Mid(LblPc.Text & StrDup(11, "."), 1, 11) & " " & TransformN(BilAmt, 8, m_IDecpos, True, "") & "Total....." & TransformN(Val(Lblnet.Text), 10, m_IDecpos, True, ""), 0)
