@@ -401,6 +401,8 @@ Partial Public Class POSOLD
         cryRpt.SetParameterValue("Date", Trim(Dt))
         ' Prints one copy, not collated, pages 1 to 999.
         cryRpt.PrintToPrinter(1, False, 1, 999)
+        cryRpt.Close()
+        cryRpt.Dispose()
 
     End Sub
 
