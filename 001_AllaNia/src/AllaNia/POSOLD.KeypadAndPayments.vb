@@ -540,6 +540,7 @@ Partial Public Class POSOLD
 
             Next
         Catch ex As Exception
+            MsgBox("Held bill not fully recalled, check items: " & ex.Message, MsgBoxStyle.OkOnly)
         End Try
         Searchshown = False
         TxtPc.Focus()
