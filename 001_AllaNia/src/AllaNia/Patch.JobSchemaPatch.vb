@@ -15,7 +15,7 @@ Partial Public Class Patch
 
         ' Each i = i + 1 / Pbar.Value pair below advances one step. A Value above Maximum raises
         ' an error in Windows Forms, so adding steps means raising this.
-        Pbar.Maximum = 9
+        Pbar.Maximum = 10
         i = 0
         Pbar.Value = 0
         db.Url = m_URL
@@ -65,14 +65,14 @@ Partial Public Class Patch
         q += vbCrLf + "SELECT * Into #Temp FROM OPENXML (@handle, 'DocumentElement/Table', 2) WITH "
         ' Date fields arrive as VARCHAR(10) and are converted to DATETIME on insert, so their
         ' format must be one the server's date settings accept.
-        q += vbCrLf + "(CJM_NO VARCHAR(25),CJM_DT VARCHAR(10),CJM_ACCOD VARCHAR(15),CJM_ACID NUMERIC(18),CJM_RMCOD VARCHAR(15),CJM_RMID NUMERIC(18),CJM_DES2 NVARCHAR(100),CJM_RATE FLOAT,"
+        q += vbCrLf + "(CJM_NO VARCHAR(25),CJM_DT VARCHAR(10),CJM_ACCOD VARCHAR(15),CJM_ACID NUMERIC(18),CJM_RMCOD VARCHAR(15),CJM_RMID NUMERIC(18),CJM_DES2 NVARCHAR(1000),CJM_RATE FLOAT,"
         q += vbCrLf + "CJM_LPO VARCHAR(25),CJM_LPODT VARCHAR(10),CJM_DES VARCHAR(100),CJM_QTY FLOAT,CJM_BRCOD VARCHAR(3),CJM_BRID NUMERIC(18),CJM_USR VARCHAR(15),CJM_PMCOD VARCHAR(15),CJM_DFLG INT)"
         ' The XML handle is released as soon as the rows are in #Temp. Everything after this works
         ' on #Temp only.
         q += vbCrLf + "EXEC sp_xml_removedocument @handle"
         q += vbCrLf + "IF @EDITDATA=0"
         q += vbCrLf + "BEGIN"
-        q += vbCrLf + "    SELECT @BRID=BR_ID,@PREFIX=LTRIM(RTRIM(ISNULL(BR_PREFIX,''))),@NJNO=ISNULL(BR_JOBNO,0) FROM BRMAS WITH (NOLOCK) WHERE BR_COD=@BRCOD"
+        q += vbCrLf + "    SELECT @BRID=BR_ID,@PREFIX=LTRIM(RTRIM(ISNULL(BR_PREFIX,''))),@NJNO=ISNULL(BR_JOBNO,0) FROM BRMAS WITH (UPDLOCK,HOLDLOCK) WHERE BR_COD=@BRCOD"
         ' Example: BR_PREFIX 'A' and BR_JOBNO 41 give 'J-A42'. STR pads to 10 characters, and
         ' LTRIM removes the padding.
         q += vbCrLf + "    SET @JOBNO='J-'+@PREFIX+LTRIM(STR(@NJNO+1,10,0))"
@@ -169,8 +169,8 @@ Partial Public Class Patch
         q += vbCrLf + "	WHERE ISNULL(TRD_DCQTY,0)<>0 GROUP BY TRD_DCSTID"
         q += vbCrLf + "	open trncursor									"
         ' The third column is a stock row id, but it is fetched into @TRD_SHID. After the loop
-        ' @TRD_SHID keeps the last id fetched, or stays NULL when no row had TRD_DCQTY. The outer
-        ' IF ISNULL(@TRD_SHID,0)=0 below runs the stock checks only in that NULL or zero case.
+        ' @TRD_SHID is set back to NULL, so the outer IF ISNULL(@TRD_SHID,0)=0 below runs the
+        ' stock checks.
         q += vbCrLf + "	fetch next from trncursor into @TRD_PC,@TRD_QTY,@TRD_SHID"
         q += vbCrLf + "	while (@@fetch_status=0)									"
         q += vbCrLf + "	begin									"
@@ -179,6 +179,7 @@ Partial Public Class Patch
         q += vbCrLf + "	END									"
         q += vbCrLf + "	CLOSE TRNCURSOR									"
         q += vbCrLf + "	DEALLOCATE TRNCURSOR    									"
+        q += vbCrLf + "	SET @TRD_SHID=NULL"
         ' A nonzero SY_ADHOC skips both availability checks.
         q += vbCrLf + "	if @ADHOC=0									"
         q += vbCrLf + "	begin									"
@@ -281,8 +282,8 @@ Partial Public Class Patch
         q += vbCrLf + "	DELETE FROM DCSALDET WHERE SD_NO=@JOBNO AND SD_BRCOD=@BRCOD AND SD_JOBID=@JOBID									"
         q += vbCrLf + "	INSERT INTO DCSALHEAD(SH_TC,SH_NO,SH_DT,SH_FLG,SH_USR,SH_BRCOD,SH_CUCOD,SH_RC,SH_CUID,SH_BRID,SH_JOBID)  "
         q += vbCrLf + "	VALUES('50',@JOBNO,@DT,'',@USR,@BRCOD,@CRCODE,@RMCOD,@CUID,@BRID,@JOBID)  "
-        ' The header id is taken as the highest SH_ID. Lines link to it through SD_SHID.
-        q += vbCrLf + "	SELECT @SALID= MAX(SH_ID) FROM DCSALHEAD WITH (NOLOCK) 									"
+        ' The header id is the identity value of the row just inserted. Lines link to it through SD_SHID.
+        q += vbCrLf + "	SELECT @SALID= SCOPE_IDENTITY() 									"
         q += vbCrLf + "	declare OrdCursor cursor for  select TRD_PC,TRD_QTY,TRD_FRQ,pm_cod,pm_nm,TRD_DIS,TRD_TAX,TRD_SRT,TRD_MRP,TRD_GOD,pm_srt,TRD_STID,  "
         ' Rows with no quantity and no free quantity are skipped. Rows whose TRD_PMID has no
         ' product are dropped by the join.
@@ -490,8 +491,8 @@ Partial Public Class Patch
         q += vbCrLf + "										Set @Ofqty =0"
         q += vbCrLf + "										SET @RemQty = @RemQty - @Bqty-@bfqty"
         q += vbCrLf + "									End  	"
-        q += vbCrLf + "									update STOMAS set st_qty=st_qty-(@bqty+@bfqty),st_DCqty=ISNULL(st_DCqty,0)+(@bqty+@bfqty) where  st_id=@st_id and st_cod=@TRD_PC  "
         q += vbCrLf + "								End  		"
+        q += vbCrLf + "									update STOMAS set st_qty=st_qty-(@bqty+@bfqty),st_DCqty=ISNULL(st_DCqty,0)+(@bqty+@bfqty) where  st_id=@st_id and st_cod=@TRD_PC  "
         q += vbCrLf + "	                        END									"
         q += vbCrLf + "	                       	set @Totval = round(@srate*@bqty/@PM_UN,@decpos)  "
         q += vbCrLf + "							set @Idisval=round(@totval*(coalesce(@TRD_DIS,0)+@odis)/100,@decpos)  "
@@ -694,7 +695,7 @@ Partial Public Class Patch
         q += vbCrLf + "VALUES('50',@BILLNO,@DT,@TOT,@TDISAMT,@TAXAMT,@COI,'',@TYP,@CASHPAID,SUBSTRING(CONVERT(CHAR,@GMDT,114),1,5),  "
         q += vbCrLf + "@USR,@BRCOD,@CRCODE,@baltopay,@CRAMT,@SRNO,@SRAMT,@CUNM,@RMCOD,@RATETYP,@SHIP1,@SHIP2,@SHIP3,@SHIP4,@SH_CESS,@SH_CESS2,@offerdis,@ORDERNO,@ORDERDATE,@OHID,"
         q += vbCrLf + "@CUID,@BRID,@ADDLESS,@ODIS,@MOBILE,@REMARK,1)  "
-        q += vbCrLf + "	SELECT @SALID= MAX(SH_ID) FROM SALHEAD WITH (NOLOCK) 			"
+        q += vbCrLf + "	SELECT @SALID= SCOPE_IDENTITY() 			"
         ' A quotation with this order number, branch and customer is set to approval flag 5 and
         ' linked to the bill.
         q += vbCrLf + "	IF LEN(LTRIM(RTRIM(@ORDERNO)))<>0			"
@@ -771,7 +772,7 @@ Partial Public Class Patch
         q += vbCrLf + "			while (@@fetch_status=0)  	"
         q += vbCrLf + "			begin   	"
         q += vbCrLf + "				set @oqty=ISNULL(@cd_qty,0) "
-        q += vbCrLf + "            update stomas set st_dcqty=ISNULL(st_dcqty,0)-@cd_qty where st_id=@st_id and st_brcod=@brcod"
+        q += vbCrLf + "            update stomas set st_dcqty=ISNULL(st_dcqty,0)-(@cd_qty+ISNULL((select sd_frq from dcsaldet with (nolock) where sd_id=@combopmid),0)) where st_id=@st_id and st_brcod=@brcod"
         q += vbCrLf + "				INSERT INTO SALDET(SD_BRCOD,SD_TC,SD_NO,SD_DT,SD_PC,SD_PN,SD_TYP,SD_SHID,SD_STID,SD_QTY,SD_SRT,SD_MRP,SD_AMT,SD_DISPER,  "
         q += vbCrLf + "				SD_DISAMT,SD_STPER,SD_TAXAMT,SD_LCOST,SD_UN,SD_SLNO,SD_BUN,SD_BRID,SD_PMID,SD_BN,SD_EXP,SD_COMBOPMID,SD_DCSDID,SD_UOM,SD_JOBID)  "
         q += vbCrLf + "VALUES (@BRCOD,'55',@BILLNO,@DT,@cd_pmcod,@PM_NM,@TYP,@SALID,@ST_ID,@OQTY,@CD_SRT,0,0,0,  "
