@@ -126,6 +126,7 @@ NextBill:
                 Calc_Coltotal()
                 ColGrid.Focus()
             Catch
+                MessageBox.Show(Err.Description)
             End Try
 
         Catch ex As Exception
@@ -400,6 +401,7 @@ NextBill:
             scatter()
 
         Catch
+            If e IsNot Nothing Then e.Cancel = True
         End Try
     End Sub
 
