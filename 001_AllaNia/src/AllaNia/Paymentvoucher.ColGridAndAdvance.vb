@@ -60,8 +60,12 @@ Partial Public Class Paymentvoucher
             If e.KeyCode = Keys.F12 Then
                 If ColGrid.CurrentCell.ColumnIndex = 3 Then
 
-                    ' F12 in column 3 copies the full column 2 amount into it.
-                    ColGrid.Item(3, ColGrid.CurrentRow.Index).Value = ColGrid.Item(2, ColGrid.CurrentRow.Index).Value
+                    ' F12 in column 3 fills it with the column 2 amount, less any column 4 amount.
+                    If rnull(ColGrid.Item(4, ColGrid.CurrentRow.Index).Value) <> 0 Then
+                        ColGrid.Item(3, ColGrid.CurrentRow.Index).Value = rnull(ColGrid.Item(2, ColGrid.CurrentRow.Index).Value) - Math.Sign(rnull(ColGrid.Item(2, ColGrid.CurrentRow.Index).Value)) * Math.Abs(rnull(ColGrid.Item(4, ColGrid.CurrentRow.Index).Value))
+                    Else
+                        ColGrid.Item(3, ColGrid.CurrentRow.Index).Value = ColGrid.Item(2, ColGrid.CurrentRow.Index).Value
+                    End If
                     Call Calc_Coltotal()
                 End If
                 Exit Sub
@@ -311,7 +315,8 @@ Partial Public Class Paymentvoucher
     End Sub
 
     Private Sub DgvAdv_MouseClick(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles DgvAdv.MouseClick
-        ' A click anywhere on a row toggles its Sel value and then recomputes the totals.
+        ' A click on a cell of a row toggles its Sel value and then recomputes the totals.
+        If DgvAdv.HitTest(e.X, e.Y).Type <> DataGridViewHitTestType.Cell OrElse DgvAdv.CurrentRow Is Nothing Then Exit Sub
         If DgvAdv.Rows(DgvAdv.CurrentRow.Index).Cells("Sel").Value = True Then
             DgvAdv.Rows(DgvAdv.CurrentRow.Index).Cells("Sel").Value = False
         Else
