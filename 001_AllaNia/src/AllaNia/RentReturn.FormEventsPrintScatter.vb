@@ -11,11 +11,7 @@ Partial Public Class RentReturn
 
     Private Sub SpRct_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
-            If MsgBox("Do You Want to Exit", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2) = MsgBoxResult.Yes Then
-                Me.Close()
-            Else
-                Return
-            End If
+            Me.Close()
         ElseIf e.KeyCode = Keys.Enter Then
             ' Enter is left alone on buttons and grids so they keep their own Enter behaviour.
             ' Everywhere else it moves to the next field like Tab.

@@ -433,10 +433,7 @@ Partial Public Class TFRBilling
 
     Private Sub SpRct_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
-            If MsgBox("Do You Want to Exit", MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2 + MsgBoxStyle.Question) = MsgBoxResult.Yes Then
-                Me.Close()
-            Else
-            End If
+            Me.Close()
         ElseIf e.KeyCode = Keys.Return Then
             ' Buttons and grids handle Enter themselves. Everywhere else, Enter moves focus like
             ' Tab.
