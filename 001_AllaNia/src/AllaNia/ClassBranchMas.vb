@@ -199,6 +199,7 @@ Public Class ClassBrmasFn
             End If
 
         Catch Ex As Exception
+            Brdata.BrExists = False
             MessageBox.Show(Ex.Message & Environment.NewLine)
         End Try
     End Sub
