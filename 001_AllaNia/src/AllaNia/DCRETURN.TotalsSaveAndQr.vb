@@ -319,17 +319,16 @@ Partial Public Class DCReturn
     Private Function getTLV(tag As Integer, Data As String) As String
         Dim src As String = ""
         Dim lenStr As String
-        ' The data length is written as hex and padded to two digits. "ABC" gives "03414243".
-        lenStr = Trim(Str(Data.Length))
+        ' The UTF-8 byte count is written as hex and padded to two digits. "ABC" gives "03414243".
+        lenStr = Trim(Str(System.Text.Encoding.UTF8.GetByteCount(Data)))
         Dim TLV As String = Hex(lenStr)
         If Len(Trim(TLV)) = 1 Then TLV = "0" & TLV
         src = src + TLV
-        While Data.Length > 0
-            ' Each character becomes the hex of its Asc code.
-            TLV = Hex(Asc(Data.Substring(0, 1).ToString()))
-            Data = Data.Substring(1, Data.Length - 1)
+        For Each b As Byte In System.Text.Encoding.UTF8.GetBytes(Data)
+            ' Each UTF-8 byte becomes two hex digits.
+            TLV = b.ToString("X2")
             src = src + TLV
-        End While
+        Next
         ' Lowercase works because HexToByte reads each pair with Val("&H..").
         src = LCase(src)
         Return src

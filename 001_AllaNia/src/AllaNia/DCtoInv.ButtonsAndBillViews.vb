@@ -462,24 +462,23 @@ Partial Public Class DCtoInv
     End Sub
 
     ''' <summary>
-    ''' Builds one hex-encoded field: a two-digit hex character count, then the hex ANSI code of
-    ''' each character, all lower-case. For "AB" the result is "024142". A length of 12 gives "0C".
+    ''' Builds one hex-encoded field: a two-digit hex UTF-8 byte count, then each UTF-8 byte in
+    ''' hex, all lower-case. For "AB" the result is "024142". A length of 12 gives "0C".
     ''' </summary>
     Private Function getTLV(ByVal tag As Integer, ByVal Data As String) As String
         Dim tlvdata As String = ""
         ' Str gives the count as decimal text, and Hex converts that text back to a number before
         ' formatting it.
-        Dim Msg As String = Trim(Str(Data.Length))
+        Dim Msg As String = Trim(Str(System.Text.Encoding.UTF8.GetByteCount(Data)))
         Dim hexstr As String = Hex(Msg)
         If Len(Trim(hexstr)) = 1 Then
             hexstr = "0" & hexstr
         End If
         tlvdata = tlvdata & hexstr
-        While Data.Length > 0
-            hexstr = Hex(Asc(Data.Substring(0, 1).ToString()))
-            Data = Data.Substring(1, Data.Length - 1)
+        For Each b As Byte In System.Text.Encoding.UTF8.GetBytes(Data)
+            hexstr = b.ToString("X2")
             tlvdata = tlvdata & hexstr
-        End While
+        Next
         tlvdata = LCase(tlvdata)
         Return tlvdata
     End Function
