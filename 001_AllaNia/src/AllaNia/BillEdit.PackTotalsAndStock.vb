@@ -181,7 +181,7 @@ Partial Public Class BillEdit
             End If
             KtFlex1.Tag = ""
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
 
     End Sub
@@ -281,8 +281,8 @@ Partial Public Class BillEdit
 
             TUstock = TUstock + rnull(dr.Item("ST_QTY"))
             ' The batch net rate is per CPM_UN units, so it is divided down to a per-unit rate
-            ' before being weighted by quantity.
-            mtmp = mtmp + (rnull(dr.Item("st_qty")) * rnull(dr("st_nrt"))) / ProData.CPM_UN
+            ' before being weighted by quantity. A base size of 0 is treated as 1.
+            mtmp = mtmp + (rnull(dr.Item("st_qty")) * rnull(dr("st_nrt"))) / IIf(rnull(ProData.CPM_UN) = 0, 1, rnull(ProData.CPM_UN))
 
 
             With sdt
