@@ -192,6 +192,7 @@ Partial Public Class Billing
 
             KtFlex1.Tag = ""
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
 
