@@ -90,9 +90,9 @@ Partial Public Class POSNEW
                     basic = Math.Round(basic / (100 + rnull(DgvItem(7, i).Value) + rnull(DgvItem(16, i).Value)) * 100, m_IDecpos)
                 End If
 
-                ' Column 9 divides quantity times rate, so it must not be zero. For example,
+                ' Column 9 divides quantity times rate; a divisor of 0 is treated as 1. For example,
                 ' quantity 2 at a basic rate of 100 with a divisor of 1 gives a gross of 200.
-                gross = Math.Round(rnull(DgvItem(3, i).Value) * basic / rnull(DgvItem(9, i).Value), m_IDecpos)
+                gross = Math.Round(rnull(DgvItem(3, i).Value) * basic / IIf(rnull(DgvItem(9, i).Value) = 0, 1, rnull(DgvItem(9, i).Value)), m_IDecpos)
                 ' A 10% discount on 200 gives 20. Tax at 18% is then charged on the remaining 180,
                 ' giving 32.40.
                 disc = Math.Round(gross * rnull(DgvItem(6, i).Value) / 100, m_IDecpos)
