@@ -122,7 +122,7 @@ Partial Public Class Billing
                                 ' When same-day redemption is off, points earned on the logged-in
                                 ' date are taken out of the balance.
                                 If Sysc.SamedayRedeem = 0 Then
-                                    Od = Srv.fvGetAQUERY(m_Constring, "select sum(isnull(p_pointamt,0)) from POINTS WITH (NOLOCK) WHERE p_trn=1 and convert(char,p_dt,111)='" & Format(m_logedinDate, "yyyy/MM/dd") & "' and P_LMCOD='" & SqlLiteral(Trim(TxtMob.Tag)) & "'", "<SERVICE_USER>", "<SERVICE_PASSWORD>")
+                                    Od = Srv.fvGetAQUERY(m_Constring, "select sum(isnull(p_pointamt,0)) from POINTS WITH (NOLOCK) WHERE p_trn=1 and convert(char,p_dt,111)='" & Format(m_logedinDate, "yyyy'/'MM'/'dd") & "' and P_LMCOD='" & SqlLiteral(Trim(TxtMob.Tag)) & "'", "<SERVICE_USER>", "<SERVICE_PASSWORD>")
                                     lblPoints.Text = Trim(TransformN(Val(lblPoints.Text) - rnull(Od.Tables(0).Rows(0).Item(0)), 10, m_IDecpos, True, ""))
                                 End If
                             End If

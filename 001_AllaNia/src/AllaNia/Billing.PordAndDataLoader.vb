@@ -250,7 +250,7 @@ SkipStk:
         M_Dt = New DataTable
         DbService1.Url = m_URL
         ' Only the first table of the returned DataSet is used for the grid.
-        dS = DbService1.fvGetProdSaleMovement(m_InvConstring, Format(DtpFrom.Value, "yyyy/MM/dd"), Format(Dtpdtt.Value, "yyyy/MM/dd"), TxtMpc.Text, Trim(TxtMbrcod.Text), Trim(TxtMparty.Text), "SERVICE_USER", "SERVICE_PASSWORD")
+        dS = DbService1.fvGetProdSaleMovement(m_InvConstring, Format(DtpFrom.Value, "yyyy'/'MM'/'dd"), Format(Dtpdtt.Value, "yyyy'/'MM'/'dd"), TxtMpc.Text, Trim(TxtMbrcod.Text), Trim(TxtMparty.Text), "SERVICE_USER", "SERVICE_PASSWORD")
         M_Dt = dS.Tables(0)
         Call GridV()
     End Sub
