@@ -103,6 +103,8 @@ Partial Public Class Billing
                 If Cusdata.AdPh <> "" And Trim(TxtMob.Text) <> Cusdata.AdPh Then
                     TxtMob.Text = Cusdata.AdPh
                     If Sysc.CusLoylty = 1 Then
+                        lblPoints.Text = ""
+                        TxtMob.Tag = ""
                         Csrdatafn.GetLoyaltyMas(Trim(TxtMob.Text), 1, Csrdata)
                         If Csrdata.LmExist = True Then
                             TxtMob.Tag = Csrdata.LmCode
