@@ -71,6 +71,7 @@ Partial Public Class Billing
             gsi.SummaryType = DevExpress.Data.SummaryItemType.Sum
             gsi.ShowInGroupColumnFooter = GridView1.Columns("Qty")
             gsi.DisplayFormat = "Total {0:n" + m_Iqtypos.ToString + "}"
+            GridView1.GroupSummary.Clear()
             GridView1.GroupSummary.Add(gsi)
             GridView1.Columns.ColumnByFieldName("Qty").SummaryItem.SummaryType = DevExpress.Data.SummaryItemType.Sum
             GridView1.Columns.ColumnByFieldName("Qty").SummaryItem.DisplayFormat = "Total: {0:n" + m_Iqtypos.ToString + "}"
