@@ -144,6 +144,7 @@ Partial Public Class Billing
     Private Sub DgStock_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DgStock.KeyDown
         If e.KeyCode = Keys.F12 Then
             ' F12 stores the st_id of the selected stock row in Stid and closes the stock panel.
+            If DgStock.CurrentRow Is Nothing Then Exit Sub
             Stid = rnull(DgStock.Rows(DgStock.CurrentRow.Index).Cells("ST_ID").Value)
             FraStock.Visible = False
         End If

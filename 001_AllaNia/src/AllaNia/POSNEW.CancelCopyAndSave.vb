@@ -198,6 +198,7 @@ Partial Public Class POSNEW
 
     Private Sub DgStock_KeyDown(sender As Object, e As KeyEventArgs) Handles DgStock.KeyDown
         If e.KeyCode = Keys.F12 Then
+            If DgStock.CurrentRow Is Nothing Then Exit Sub
             Stid = Module1.rnull(DgStock.Rows(DgStock.CurrentRow.Index).Cells("ST_ID").Value)
             FraStock.Visible = False
             AddtoGrid(1)
