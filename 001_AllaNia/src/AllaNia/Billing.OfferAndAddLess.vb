@@ -319,6 +319,7 @@ Partial Public Class Billing
     Private Sub DgvPack_KeyDown(sender As Object, e As KeyEventArgs) Handles DgvPack.KeyDown
         On Error Resume Next
         If e.KeyCode = 13 Then  ''Enter Pressed
+            If DgvPack.CurrentRow Is Nothing Then Exit Sub
             ' The price is rewritten only when the chosen pack size differs from the line's
             ' current one. Column 26 is set either way.
             If rnull(KtFlex1.TextMatrix(KtFlex1.Row, 4)) <> rnull(DgvPack(0, DgvPack.CurrentRow.Index).Value) Then
