@@ -16,7 +16,7 @@ Partial Public Class BrJVXgrid
 
     Private Sub GridView2_ValidatingEditor(sender As Object, e As DevExpress.XtraEditors.Controls.BaseContainerValidateEditorEventArgs) Handles GridView2.ValidatingEditor
         Dim Stat As Double = 0
-        ' Any error during validation is swallowed, and the edit is then accepted as typed.
+        ' Any error during validation rejects the edit and shows the error.
         Try
 
             If GridView2.FocusedColumn.Name = "colAcCode" Then
@@ -187,6 +187,8 @@ Partial Public Class BrJVXgrid
             End If
 
         Catch ex As Exception
+            e.Valid = False
+            e.ErrorText = ex.Message
         End Try
     End Sub
 
