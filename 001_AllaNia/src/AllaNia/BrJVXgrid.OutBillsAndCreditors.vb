@@ -186,7 +186,7 @@ Ds:
                     ' record for that line stays deleted.
                     If rnull(.Cells("adjamt").Value) + rnull(.Cells("disamt").Value) <> 0 Then
                         Try
-                            RctDataFn.AddMHashcol("MJ", Val(Txtvou.Text), ComputerName(), j, RnullS(.Cells("billno").Value), .Cells("billdt").Value, rnull(.Cells("adjamt").Value), rnull(.Cells("disamt").Value), 0, 0, Acna, RnullS(.Cells("bc").Value), SpCod, Brdata.Brid, RnullS(.Cells("avtyp").Value), rnull(.Cells("avno").Value), rnull(.Cells("asn").Value), "2", DbService1)
+                            RctDataFn.AddMHashcol("MJ", Val(Txtvou.Text), ComputerName(), j, RnullS(.Cells("billno").Value), Date.ParseExact(CStr(.Cells("billdt").Value), "dd/MM/yyyy", System.Globalization.CultureInfo.CurrentCulture), rnull(.Cells("adjamt").Value), rnull(.Cells("disamt").Value), 0, 0, Acna, RnullS(.Cells("bc").Value), SpCod, Brdata.Brid, RnullS(.Cells("avtyp").Value), rnull(.Cells("avno").Value), rnull(.Cells("asn").Value), "2", DbService1)
                         Catch
                             MessageBox.Show(Err.Description)
                         End Try

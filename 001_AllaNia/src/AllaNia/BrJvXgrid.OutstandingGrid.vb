@@ -79,7 +79,7 @@ Partial Public Class BrJVXgrid
 
             If rnull(Dr.Cells("adjamt").Value) + rnull(Dr.Cells("disamt").Value) <> 0 Then
                 Try
-                    RctDataFn.AddMHashcol("MJ", Val(Txtvou.Text), ComputerName, bbno, RnullS(Dr.Cells("billno").Value), CDate(Dr.Cells("billdt").Value), rnull(Dr.Cells("adjamt").Value), rnull(Dr.Cells("disamt").Value), 0, 0, jcode, RnullS(Dr.Cells("bc").Value), tcol, Brdata.Brid, RnullS(Dr.Cells("avtyp").Value), rnull(Dr.Cells("avno").Value), rnull(Dr.Cells("asn").Value), "1", DbService1)
+                    RctDataFn.AddMHashcol("MJ", Val(Txtvou.Text), ComputerName, bbno, RnullS(Dr.Cells("billno").Value), Date.ParseExact(CStr(Dr.Cells("billdt").Value), "dd/MM/yyyy", System.Globalization.CultureInfo.CurrentCulture), rnull(Dr.Cells("adjamt").Value), rnull(Dr.Cells("disamt").Value), 0, 0, jcode, RnullS(Dr.Cells("bc").Value), tcol, Brdata.Brid, RnullS(Dr.Cells("avtyp").Value), rnull(Dr.Cells("avno").Value), rnull(Dr.Cells("asn").Value), "1", DbService1)
                 Catch ex As Exception
                     ' A failed save is only reported; the loop goes on with the remaining bills
                     ' and the voucher lines already written stay.
