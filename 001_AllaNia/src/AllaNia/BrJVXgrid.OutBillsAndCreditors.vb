@@ -176,7 +176,7 @@ Ds:
                         GridView2.SetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns("Brid"), Brdata.Brid)
                         GridView2.SetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns("Remark"), "Adjusted Bill No." & RnullS(.Cells("Billno").Value))
                     Else
-                        SpDt.Rows.Add(SpDt.Rows.Count, Acna, SCnam, RnullS(.Cells("bc").Value), Trim(RnullS(.Cells("Billno").Value)), IIf(rnull(.Cells("adjamt").Value) > 0, rnull(.Cells("adjamt").Value), 0), IIf(rnull(.Cells("adjamt").Value) < 0, Math.Abs(rnull(.Cells("adjamt").Value)), 0), "Adjusted Bill No." & RnullS(.Cells("Billno").Value), Format(dtpdt.Value, "yyyy-MM-dd"), "", "", "", "SC", "", SpCod, 0, Brdata.Brid)
+                        SpDt.Rows.Add(SpDt.Rows.Count + 1, Acna, SCnam, RnullS(.Cells("bc").Value), Trim(RnullS(.Cells("Billno").Value)), IIf(rnull(.Cells("adjamt").Value) > 0, rnull(.Cells("adjamt").Value), 0), IIf(rnull(.Cells("adjamt").Value) < 0, Math.Abs(rnull(.Cells("adjamt").Value)), 0), "Adjusted Bill No." & RnullS(.Cells("Billno").Value), Format(dtpdt.Value, "yyyy-MM-dd"), "", "", "", "SC", "", SpCod, 0, Brdata.Brid)
                         j = SpDt.Rows.Count
                     End If
                     ' The old bill-wise record for this line is deleted first, so saving again
