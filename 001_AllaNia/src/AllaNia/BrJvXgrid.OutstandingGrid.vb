@@ -296,10 +296,10 @@ Nexit:
 
             Sdt = New DataColumn("Select")
             Sdt.DataType = Type.GetType("System.Boolean")
+            Sdt.DefaultValue = False
             RtcOUtdt.Columns.Add(Sdt)
             ' The table is bound again so the grid shows the newly added column.
             DgvOut.DataSource = RtcOUtdt
-            Sdt.DefaultValue = False
 
             ' Sorting is turned off so rows stay in load order, saved adjustments ahead of new
             ' outstanding bills.
@@ -359,7 +359,7 @@ Nexit:
             SendKeys.Send("{Tab}") : SendKeys.Send("{Tab}") : SendKeys.Send("{Tab}")
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
