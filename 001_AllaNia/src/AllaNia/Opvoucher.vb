@@ -1078,7 +1078,7 @@ Skp:
                     Try
 
 
-                        RctDataFn.AddHashcol("Op", Val(Txtvou.Text), ComputerName(), slno, RnullS(row.Cells.Item("billno").Value), CDate(row.Cells.Item("billdt").Value), rnull(row.Cells.Item("adjamt").Value), rnull(row.Cells.Item("disamt").Value), 0, 0, Code, s, RnullS(row.Cells.Item("avtyp").Value), rnull(row.Cells.Item("avno").Value), rnull(row.Cells.Item("asn").Value), Acid, Val(TxtBc.Tag), DbService1)
+                        RctDataFn.AddHashcol("Op", Val(Txtvou.Text), ComputerName(), slno, RnullS(row.Cells.Item("billno").Value), Date.ParseExact(RnullS(row.Cells.Item("billdt").Value), "dd/MM/yyyy", System.Globalization.CultureInfo.CurrentCulture), rnull(row.Cells.Item("adjamt").Value), rnull(row.Cells.Item("disamt").Value), 0, 0, Code, s, RnullS(row.Cells.Item("avtyp").Value), rnull(row.Cells.Item("avno").Value), rnull(row.Cells.Item("asn").Value), Acid, Val(TxtBc.Tag), DbService1)
 
 
                     Catch
