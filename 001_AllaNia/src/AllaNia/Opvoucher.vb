@@ -955,7 +955,7 @@ Skp:
             If ColGrid.Tag = "Y" Then Exit Sub
 
             If e.KeyCode = Windows.Forms.Keys.Space Then
-                If ColGrid.CurrentCell.ColumnIndex = 9 Then
+                If ColGrid.CurrentCell.ColumnIndex = 11 Then
 
                     If ColGrid.Rows(ColGrid.CurrentCell.RowIndex).Cells("Sel").Value = True Then
                         ColGrid.Rows(ColGrid.CurrentCell.RowIndex).Cells("Adjamt").Value = 0
