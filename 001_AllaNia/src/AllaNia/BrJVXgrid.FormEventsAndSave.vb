@@ -99,7 +99,7 @@ Partial Public Class BrJVXgrid
             Next Ro
             CmdSave.Enabled = False
             Call SaveData() : ClearAll() : Txtvou.Focus()
-        Catch : End Try
+        Catch : CmdSave.Enabled = True : End Try
     End Sub
 
     Private Sub SaveData()
@@ -145,6 +145,7 @@ Partial Public Class BrJVXgrid
             RctDataFn.AddMJV(RctData, RctData.Det, DbService1)
         Catch
             MsgBox(Err.Description)
+            Throw
         End Try
     End Sub
 
