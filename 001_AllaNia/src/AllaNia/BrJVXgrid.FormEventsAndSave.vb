@@ -274,6 +274,7 @@ Partial Public Class BrJVXgrid
             RctDataFn.GetMJV(Val(Txtvou.Text), RctData, EditDt, DbService1)
             If RctData.VouExists = False Then
                 Editing = False
+                CmdSave.Enabled = m_mjvRight
             Else
                 If Len(Trim(m_BranchCode)) <> 0 Then
                     If Trim(RctData.Brcod) <> Trim(m_BranchCode) Then
