@@ -130,10 +130,12 @@ Partial Public Class Contravou
                 End If
             Next
             ' Me.Enabled is True while the form is in use, so Save is switched off before SaveData
-            ' runs. SaveData catches its own errors, so ClearAll and the focus move run whether or
-            ' not the save succeeded.
+            ' runs. SaveData passes its errors on, so a failed save is shown here and the voucher
+            ' stays on screen.
             CmdSave.Enabled = Not Me.Enabled : SaveData() : ClearAll() : Txtvou.Focus()
         Catch
+            MsgBox(Err.Description)
+            CmdSave.Enabled = m_ContraRight
         End Try
     End Sub
     Private Sub SaveData()
@@ -205,7 +207,7 @@ Partial Public Class Contravou
             RctData.Det = Sw.ToString
             RctDataFn.AddCONTRAVou(RctData, RctData.Det, DbService1)
         Catch exp As Exception
-            MsgBox(Err.Description)
+            Throw
         End Try
     End Sub
     Private Sub Fill_BillBack(ByVal slno As Integer, ByVal Code As String, ByVal Acid As Double, ByVal brid As Double)

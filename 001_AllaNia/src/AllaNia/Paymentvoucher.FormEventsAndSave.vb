@@ -244,9 +244,16 @@ Partial Public Class Paymentvoucher
                 End If
             End If
 
+            If Len(Trim(TxtCode.Text)) = 0 Then
+                MessageBox.Show("Code Blank ! Cannot Save")
+                Exit Sub
+            End If
+
             CmdSave.Enabled = False : Call SaveData() : ClearAll() : Txtvou.Focus()
 
         Catch
+            MsgBox(Err.Description)
+            CmdSave.Enabled = m_PvRight
         End Try
     End Sub
 
@@ -350,7 +357,7 @@ Partial Public Class Paymentvoucher
 
             RctDataFn.AddPayVou(RctData, RctData.Det, DbService1)
         Catch
-            MsgBox(Err.Description)
+            Throw
         End Try
     End Sub
 
