@@ -162,6 +162,7 @@ Partial Public Class ContraXgrid
                 End If
             End If
         Catch
+            If e IsNot Nothing Then e.Cancel = True
         End Try
     End Sub
 

@@ -402,6 +402,7 @@ l1:
             scatter()
 
         Catch ex As Exception
+            e.Cancel = True
         End Try
     End Sub
 

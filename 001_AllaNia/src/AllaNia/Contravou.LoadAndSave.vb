@@ -105,6 +105,7 @@ Partial Public Class Contravou
             If Not Brdata.BrExists Then e.Cancel = True : Exit Sub
             LblBc.Text = Brdata.Brnm : TxtBc.Tag = Brdata.Brid : LblBc.Tag = Brdata.Brad1 + " " + Brdata.Brad2 + " " + Brdata.Brpl
         Catch
+            If e IsNot Nothing Then e.Cancel = True
         End Try
     End Sub
     Private Sub CmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdSave.Click

@@ -376,6 +376,7 @@ NextRow1:
             End If
             scatter()
         Catch ex As Exception
+            e.Cancel = True
         End Try
     End Sub
 

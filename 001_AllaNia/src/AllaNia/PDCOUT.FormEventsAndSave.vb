@@ -162,6 +162,7 @@ Partial Public Class PDCOUT
                 End If
             End If
         Catch ex As Exception
+            If e IsNot Nothing Then e.Cancel = True
         End Try
     End Sub
 
@@ -188,6 +189,7 @@ Partial Public Class PDCOUT
                 CmdExit.Tag = Brdata.Brad1 & " " & Brdata.Brad2 & " " & Brdata.Brpl
             End If
         Catch ex As Exception
+            If e IsNot Nothing Then e.Cancel = True
         End Try
     End Sub
 

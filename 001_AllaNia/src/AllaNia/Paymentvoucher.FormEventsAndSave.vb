@@ -180,6 +180,7 @@ Partial Public Class Paymentvoucher
             ' The chart covers the period from the accounting start date to the voucher date.
             If Chkchart.Checked Then GETCHART(Acdata.Acid, Format(m_Sysc.AcStartDate, "yyyy-MM-dd"), Format(dtpdt.Value, "yyyy-MM-dd"))
         Catch
+            If e IsNot Nothing Then e.Cancel = True
         End Try
     End Sub
 
@@ -214,7 +215,7 @@ Partial Public Class Paymentvoucher
             ' The branch id is kept in Tag for SaveData and Fill_BillBack.
             TxtBc.Tag = Brdata.Brid
         Catch
-
+            If e IsNot Nothing Then e.Cancel = True
         End Try
     End Sub
 
