@@ -223,7 +223,7 @@ Partial Public Class Contravou
                 ' Each bill is saved in its own Try, so one failure is reported and the remaining
                 ' bills are still sent.
                 Try
-                    RctDataFn.AddMHashcol("M1", Val(Txtvou.Text), ComputerName(), slno, RnullS(Row.Cells("billno").Value), CDate(Row.Cells("billdt").Value), Rnull(Row.Cells("adjamt").Value), Rnull(Row.Cells("disamt").Value), 0, 0, Code, RnullS(Row.Cells("bc").Value), Rnull(Row.Cells("acid").Value), Rnull(Row.Cells("brid").Value), DbService1)
+                    RctDataFn.AddMHashcol("M1", Val(Txtvou.Text), ComputerName(), slno, RnullS(Row.Cells("billno").Value), Date.ParseExact(Trim(RnullS(Row.Cells("billdt").Value)), "dd/MM/yyyy", System.Globalization.CultureInfo.CurrentCulture), Rnull(Row.Cells("adjamt").Value), Rnull(Row.Cells("disamt").Value), 0, 0, Code, RnullS(Row.Cells("bc").Value), Rnull(Row.Cells("acid").Value), Rnull(Row.Cells("brid").Value), DbService1)
                 Catch
                     MessageBox.Show(Err.Description)
                 End Try

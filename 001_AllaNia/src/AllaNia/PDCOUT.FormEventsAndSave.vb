@@ -339,7 +339,7 @@ Partial Public Class PDCOUT
                 If rnull(row.Cells("adjamt").Value) + rnull(row.Cells("disamt").Value) <> 0 Then
                     ' A failure on one row is reported and does not stop the rows after it.
                     Try
-                        RctDataFn.AddHashcol("PO", Val(Txtvou.Text), ComputerName(), slno, RnullS(row.Cells("billno").Value), row.Cells("billdt").Value, rnull(row.Cells("adjamt").Value), rnull(row.Cells("disamt").Value), 0, 0, Code, RnullS(row.Cells("avtyp").Value), rnull(row.Cells("avno").Value), rnull(row.Cells("asn").Value), Acid, Val(TxtBc.Tag), DbService1)
+                        RctDataFn.AddHashcol("PO", Val(Txtvou.Text), ComputerName(), slno, RnullS(row.Cells("billno").Value), Date.ParseExact(Trim(RnullS(row.Cells("billdt").Value)), "dd/MM/yyyy", System.Globalization.CultureInfo.CurrentCulture), rnull(row.Cells("adjamt").Value), rnull(row.Cells("disamt").Value), 0, 0, Code, RnullS(row.Cells("avtyp").Value), rnull(row.Cells("avno").Value), rnull(row.Cells("asn").Value), Acid, Val(TxtBc.Tag), DbService1)
                     Catch ex As Exception
                         MessageBox.Show(Err.Description)
                     End Try

@@ -376,7 +376,7 @@ Partial Public Class Paymentvoucher
                 If rnull(row.Cells("adjamt").Value) + rnull(row.Cells("disamt").Value) <> 0 Then
                     ' An error on one bill is shown and the loop moves on to the next bill.
                     Try
-                        RctDataFn.AddHashcol("03", Val(Txtvou.Text), ComputerName(), slno, RnullS(row.Cells("billno").Value), row.Cells("billdt").Value, rnull(row.Cells("adjamt").Value), rnull(row.Cells("disamt").Value), 0, 0, Code, RnullS(row.Cells("avtyp").Value), rnull(row.Cells("avno").Value), CInt(rnull(row.Cells("asn").Value)), Acid, Val(TxtBc.Tag), DbService1)
+                        RctDataFn.AddHashcol("03", Val(Txtvou.Text), ComputerName(), slno, RnullS(row.Cells("billno").Value), Date.ParseExact(Trim(RnullS(row.Cells("billdt").Value)), "dd/MM/yyyy", System.Globalization.CultureInfo.CurrentCulture), rnull(row.Cells("adjamt").Value), rnull(row.Cells("disamt").Value), 0, 0, Code, RnullS(row.Cells("avtyp").Value), rnull(row.Cells("avno").Value), CInt(rnull(row.Cells("asn").Value)), Acid, Val(TxtBc.Tag), DbService1)
                     Catch
                         MessageBox.Show(Err.Description)
                     End Try
