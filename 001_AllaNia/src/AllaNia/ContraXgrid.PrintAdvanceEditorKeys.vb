@@ -357,8 +357,8 @@ Partial Public Class ContraXgrid
     End Sub
 
     Private Sub DgvAdv_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles DgvAdv.MouseClick
-        ' A click anywhere in the grid toggles Sel on the current row, then totals are redone.
-        If DgvAdv.CurrentRow Is Nothing Then Exit Sub
+        ' A click on a cell of the grid toggles Sel on the current row, then totals are redone.
+        If DgvAdv.HitTest(e.X, e.Y).Type <> DataGridViewHitTestType.Cell OrElse DgvAdv.CurrentRow Is Nothing Then Exit Sub
         If DgvAdv.Rows(DgvAdv.CurrentRow.Index).Cells("Sel").Value = True Then
             DgvAdv.Rows(DgvAdv.CurrentRow.Index).Cells("Sel").Value = False
         Else

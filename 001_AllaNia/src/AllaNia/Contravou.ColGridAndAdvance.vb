@@ -179,6 +179,7 @@ Namespace allaNia
             Dim strn As String
             Dim DC As DataColumn
             Dim TotalAdvamt As Double = 0
+            If ColGrid.CurrentRow Is Nothing Then Exit Sub
             ' The bill grid stays disabled while the advance panel is open. Both exit paths enable
             ' it again.
             FraCol.Enabled = False
@@ -322,7 +323,8 @@ Namespace allaNia
         End Sub
 
         Private Sub DgvAdv_MouseClick(sender As Object, e As MouseEventArgs) Handles DgvAdv.MouseClick
-            ' A click anywhere on a row toggles that row's Sel and then recomputes the totals.
+            ' A click on a cell of a row toggles that row's Sel and then recomputes the totals.
+            If DgvAdv.HitTest(e.X, e.Y).Type <> DataGridViewHitTestType.Cell OrElse DgvAdv.CurrentRow Is Nothing Then Exit Sub
             If DgvAdv.Rows(DgvAdv.CurrentRow.Index).Cells("Sel").Value = True Then
                 DgvAdv.Rows(DgvAdv.CurrentRow.Index).Cells("Sel").Value = False
             Else

@@ -160,6 +160,7 @@ Partial Public Class PDCOUT
     Private Sub BtnAdv_Click(sender As Object, e As System.EventArgs) Handles BtnAdv.Click
         Dim dtRasied As New DataTable
         Dim dtDet As New DataTable
+        If ColGrid.CurrentRow Is Nothing Then Exit Sub
         FraCol.Enabled = False
 
         Dim g_total As Double = 0
@@ -311,7 +312,8 @@ Partial Public Class PDCOUT
     End Sub
 
     Private Sub DgvAdv_MouseClick(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles DgvAdv.MouseClick
-        ' A click anywhere on a row toggles its Sel value and then recomputes the totals.
+        ' A click on a cell of a row toggles its Sel value and then recomputes the totals.
+        If DgvAdv.HitTest(e.X, e.Y).Type <> DataGridViewHitTestType.Cell OrElse DgvAdv.CurrentRow Is Nothing Then Exit Sub
         If DgvAdv.Rows(DgvAdv.CurrentRow.Index).Cells("Sel").Value = True Then
             DgvAdv.Rows(DgvAdv.CurrentRow.Index).Cells("Sel").Value = False
         Else

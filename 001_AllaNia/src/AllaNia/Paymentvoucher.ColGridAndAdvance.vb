@@ -164,6 +164,7 @@ Partial Public Class Paymentvoucher
     Private Sub BtnAdv_Click(sender As Object, e As System.EventArgs) Handles BtnAdv.Click
         Dim dtRasied As New DataTable
         Dim dtDet As New DataTable
+        If ColGrid.CurrentRow Is Nothing Then Exit Sub
         FraCol.Enabled = False
 
         Dim g_total As Double = 0
