@@ -45,9 +45,9 @@ Namespace allaNia
                     End If
                 End If
                 If e.KeyCode = Keys.F12 Then
-                    ' F12 fills the received column with the full amount from column 2.
+                    ' F12 fills the received column with the column 2 amount, less any column 4 amount.
                     If ColGrid.CurrentCell.ColumnIndex = 3 Then
-                        ColGrid(3, ColGrid.CurrentRow.Index).Value = ColGrid(2, ColGrid.CurrentRow.Index).Value
+                        ColGrid(3, ColGrid.CurrentRow.Index).Value = Rnull(ColGrid(2, ColGrid.CurrentRow.Index).Value) - Math.Sign(Rnull(ColGrid(2, ColGrid.CurrentRow.Index).Value)) * Math.Abs(Rnull(ColGrid(4, ColGrid.CurrentRow.Index).Value))
                         Calc_Coltotal()
                     End If
                     Exit Sub

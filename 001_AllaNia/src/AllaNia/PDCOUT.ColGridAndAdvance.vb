@@ -60,8 +60,8 @@ Partial Public Class PDCOUT
             If e.KeyCode = Keys.F12 Then
                 If ColGrid.CurrentCell.ColumnIndex = 3 Then
 
-                    ' F12 in column 3 copies the full column 2 amount into it.
-                    ColGrid.Item(3, ColGrid.CurrentRow.Index).Value = ColGrid.Item(2, ColGrid.CurrentRow.Index).Value
+                    ' F12 in column 3 fills it with the column 2 amount, less any column 4 amount.
+                    ColGrid.Item(3, ColGrid.CurrentRow.Index).Value = rnull(ColGrid.Item(2, ColGrid.CurrentRow.Index).Value) - Math.Sign(rnull(ColGrid.Item(2, ColGrid.CurrentRow.Index).Value)) * Math.Abs(rnull(ColGrid.Item(4, ColGrid.CurrentRow.Index).Value))
                     Call Calc_Coltotal()
                 End If
                 Exit Sub
