@@ -121,8 +121,8 @@ lp_000:
 
                 If GridView2.FocusedColumn.Name = "colPCentre" Then
                     TxtPc.Text = RnullS(GridView2.GetRowCellValue(GridView2.FocusedRowHandle, "PCentre"))
-                    m_SrchPROFIT(TxtPc)
 lp_001:
+                    m_SrchPROFIT(TxtPc)
                     GridView2.SetRowCellValue(GridView2.FocusedRowHandle, GridView2.Columns("PCentre"), TxtPc.Text)
                     GridView2.RefreshRow(GridView2.FocusedRowHandle)
 
