@@ -230,6 +230,8 @@ Partial Public Class Contravou
             Next
             ColGrid.Tag = ""
         Catch
+            MessageBox.Show(Err.Description)
+            ColGrid.Tag = ""
         End Try
     End Sub
     Private Sub ClearColgrid()

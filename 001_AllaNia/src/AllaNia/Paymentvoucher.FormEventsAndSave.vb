@@ -385,6 +385,8 @@ Partial Public Class Paymentvoucher
             Next
             ColGrid.Tag = ""
         Catch
+            MessageBox.Show(Err.Description)
+            ColGrid.Tag = ""
         End Try
     End Sub
 
