@@ -35,7 +35,7 @@ Public Class ClassJVFn
                 MessageBox.Show("Not Saved")
             End If
         Catch
-            MsgBox(Err.Description)
+            Throw
         End Try
     End Sub
 
@@ -76,7 +76,7 @@ Public Class ClassJVFn
                 MessageBox.Show("Not Saved")
             End If
         Catch
-            MsgBox(Err.Description)
+            Throw
         End Try
     End Sub
 

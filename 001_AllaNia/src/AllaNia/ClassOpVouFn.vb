@@ -18,7 +18,7 @@ Public Class ClassOpVouFn
                 MessageBox.Show("Not Saved")
             End If
         Catch
-            MsgBox(Err.Description)
+            Throw
         End Try
     End Sub
 
