@@ -656,7 +656,7 @@ Public Class SEvoucher
 
             If Not (Profitdata.PrExists) Then
                 If Len(Trim(RnullS(KtFlex1.get_TextMatrix(KtFlex1.Row, 9)))) <> 0 Then
-                    LblError.Text = Trim(RnullS(KtFlex1.get_TextMatrix(KtFlex1.Row, 1)))
+                    LblError.Text = Trim(RnullS(KtFlex1.get_TextMatrix(KtFlex1.Row, 9)))
                     m_SrchPROFIT(LblError)
                     KtFlex1.CtlText = LblError.Text
                     KtFlex1.set_TextMatrix(KtFlex1.Row, 9, LblError.Text)
