@@ -160,9 +160,11 @@ Public Class GpBil
 skip1:
         Next
         ' Closes the last bill's subtotal, which the loop never reaches. With no matching rows
-        ' this still adds a zero "Total" row before the grand total.
+        ' no "Total" row is added.
         h = ((gpc - gp) / IIf(gpc = 0, 1, gpc)) * 100
-        dt.Rows.Add(New Object() {"", "Total", "", "", TransformN(h, 6, 2), TransformN(tprofit, 12, m_IDecpos), "", "", TransformN(gpc, 12, m_IDecpos), "", "*"})
+        If f_ty = True Then
+            dt.Rows.Add(New Object() {"", "Total", "", "", TransformN(h, 6, 2), TransformN(tprofit, 12, m_IDecpos), "", "", TransformN(gpc, 12, m_IDecpos), "", "*"})
+        End If
 
         ' gt and gam are never reset per bill, so the grand total covers every bill that passed
         ' the rep filter.
