@@ -160,6 +160,7 @@ Public Class ModelCOLTRA
             ' m_IDecpos sets the decimals, e.g. 2 gives "N2" and 1234.5 shows as 1,234.50.
             GridView1.Columns("Amount").DisplayFormat.FormatString = "N" & LTrim(Str(m_IDecpos))
 
+            GridView1.GroupSummary.Clear()
             Dim summaryItem1 As New GridGroupSummaryItem
             summaryItem1.FieldName = "Amount"
             summaryItem1.SummaryType = DevExpress.Data.SummaryItemType.Sum
