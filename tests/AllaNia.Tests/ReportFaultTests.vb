@@ -1,6 +1,6 @@
 Imports allaNia
 
-''' <summary>Faults of the GP reports, Job Entry and the Job Register. Codes start
+''' <summary>Faults of the GP reports, Job Entry, the Job Register and Job Import Stock Out. Codes start
 ''' with T69 so no other test meets them.</summary>
 Public Class ReportFaultTests
     ''' <summary>The texts of a DataGridView's rows (the new-item row left out), one string per row.</summary>
@@ -98,6 +98,33 @@ Public Class ReportFaultTests
                    f.BtnOk.PerformClick()
                    Assert.Equal({"T69MAT|3"}, lines())
                    f.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Job_import_stock_out_converts_the_lines_left_ticked_when_other_cells_are_clicked()
+        Ui.Run(Sub()
+                   Dim m = T2.Admin()
+                   Try
+                       Account("T69J1", "T69 JOB PARTY", "SD")
+                       Exec("insert into promas (pm_cod, pm_nm, pm_hnm) select 'T69JP', 'T69 JOB ITEM', 'T69 JOB ITEM' where not exists (select 1 from promas where pm_cod = 'T69JP')",
+                            "delete from jobimportdetail where ad_vn = 92069",
+                            "insert into jobimportdetail (ad_vn, ad_dt, ad_slno, ad_accod, ad_pmcod, ad_qty, ad_usr) values " &
+                            "(92069, '2024-04-05', 1, 'T69J1', 'T69JP', 7, 'ADMIN'), (92069, '2024-04-05', 2, 'T69J1', 'T69JP', 3, 'ADMIN')")
+                       Dim f = OpenFrom(Of JobImportOutward)(m.JobImportStockOutToolStripMenuItem)
+                       Dim row = Function(sl As Integer) f.DgvItem.Rows.Cast(Of DataGridViewRow)().First(Function(r) Convert.ToString(r.Cells("AD_ACCOD").Value) = "T69J1" AndAlso CInt(r.Cells("AD_SLNO").Value) = sl).Index
+                       ' The first line's party is looked at; the second line's tick is taken off.
+                       ClickCell(f.DgvItem, row(1), f.DgvItem.Columns("AC_NM").Index)
+                       ClickCell(f.DgvItem, row(2), f.DgvItem.Columns("Sel").Index)
+                       Ui.AnswerYes = True
+                       f.BtnConvert.PerformClick()
+                       Assert.Equal("1", Scalar("select ad_flg from jobimportdetail where ad_vn = 92069 and ad_slno = 1"))
+                       Assert.Equal("0", Scalar("select ad_flg from jobimportdetail where ad_vn = 92069 and ad_slno = 2"))
+                   Finally
+                       Ui.AnswerYes = False
+                       CloseAll()
+                       Exec("delete from jobimportdetail where ad_vn = 92069")
+                   End Try
                End Sub)
     End Sub
 End Class
