@@ -227,7 +227,7 @@ Public Class GSTR1HSNNEW
     End Sub
 
     Private Sub BtnNextSrch_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnNextSrch.Click
-        Call Search(RptView.CurrentRow.Index + 1)
+        If RptView.CurrentRow Is Nothing Then Call Search(0) Else Call Search(RptView.CurrentRow.Index + 1)
     End Sub
 End Class
 End Namespace

@@ -299,7 +299,7 @@ Public Class PurchaseBillWise
     Private Sub BtnNextSrch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnNextSrch.Click
         ' The search starts on the row below the current one, so repeated presses walk downward.
         ' It does not wrap, and past the last match nothing changes.
-        Call Search(RptView.CurrentRow.Index + 1)
+        If RptView.CurrentRow Is Nothing Then Call Search(0) Else Call Search(RptView.CurrentRow.Index + 1)
     End Sub
 
     ''' <summary>
