@@ -68,11 +68,10 @@ Public Class JobImport
         ClearFlex()
     End Sub
     ''' <summary>
-    ''' Binds Dt first and adds "Sel" afterwards, so the grid gets a column for it. Existing rows
+    ''' Adds "Sel" to Dt before binding it, so the grid gets a column for it. Existing rows
     ''' take the default True, so every row starts ticked while ChkSel starts unchecked.
     ''' </summary>
     Private Sub ClearFlex()
-        DgvItem.DataSource = Dt
         DgvItem.EnableHeadersVisualStyles = False
         DgvItem.ColumnHeadersDefaultCellStyle.BackColor = Color.SteelBlue
         DgvItem.ColumnHeadersDefaultCellStyle.ForeColor = Color.White
@@ -86,6 +85,7 @@ Public Class JobImport
             Dt.Columns.Add(dtcolumn01)
         Catch ex As Exception
         End Try
+        DgvItem.DataSource = Dt
         For Each c1 As DataGridViewColumn In DgvItem.Columns
             c1.SortMode = DataGridViewColumnSortMode.NotSortable
         Next
@@ -384,6 +384,7 @@ Public Class JobImport
         Dim rptdoc As New CrystalDecisions.CrystalReports.Engine.ReportDocument
         Dt = New DataTable
         Application.DoEvents()
+        rptdoc.Dispose() : R.Dispose()
     End Sub
     Private Sub cmdExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnexit.Click
         Me.Close()
@@ -467,11 +468,13 @@ Public Class JobImport
     End Sub
 
     ''' <summary>
-    ''' The grid is read-only, so ticks are toggled here. Any click in the grid flips the current
-    ''' row's Sel, whichever cell was clicked.
+    ''' The grid is read-only, so ticks are toggled here. A click on the current row's Sel cell
+    ''' flips it.
     ''' </summary>
     Private Sub DgvItem_MouseClick(sender As Object, e As MouseEventArgs) Handles DgvItem.MouseClick
         If DgvItem.CurrentRow Is Nothing Then Exit Sub
+        Dim hit As DataGridView.HitTestInfo = DgvItem.HitTest(e.X, e.Y)
+        If hit.Type <> DataGridViewHitTestType.Cell OrElse hit.RowIndex <> DgvItem.CurrentRow.Index OrElse DgvItem.Columns(hit.ColumnIndex).Name <> "Sel" Then Exit Sub
         If DgvItem.Rows(DgvItem.CurrentRow.Index).Cells("Sel").Value = True Then
             DgvItem.Rows(DgvItem.CurrentRow.Index).Cells("Sel").Value = False
         Else
