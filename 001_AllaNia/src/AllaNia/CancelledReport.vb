@@ -451,6 +451,7 @@ Public Class CancelledReport
         summary2.SummaryType = DevExpress.Data.SummaryItemType.Sum
         summary2.ShowInGroupColumnFooter = Ledview.Columns.ColumnByFieldName("Amount")
         summary2.DisplayFormat = "Total {0:n" & m_IDecpos.ToString & "}"
+        Ledview.GroupSummary.Clear()
         Ledview.GroupSummary.Add(summary2)
         Ledview.Columns.ColumnByFieldName("Amount").SummaryItem.SummaryType = DevExpress.Data.SummaryItemType.Sum
         Ledview.Columns.ColumnByFieldName("Amount").SummaryItem.DisplayFormat = "Total: {0:n" & m_IDecpos.ToString & "}"
@@ -574,7 +575,7 @@ Public Class CancelledReport
 
             Grpstr = "|" & Replace(e.Column.Name, "col", "") & "-"
 
-            Me.GrpString = Replace(GrpString, Grpstr, "")
+            Me.GrpString = System.Text.RegularExpressions.Regex.Replace(GrpString, System.Text.RegularExpressions.Regex.Escape(Grpstr) & "\d+", "")
         End If
 
         If e.IsForGroupRow Then
