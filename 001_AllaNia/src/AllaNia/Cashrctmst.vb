@@ -650,8 +650,8 @@ Nextrow:
 
     ''' <summary>
     ''' Loads the receipt for the typed number. Empty text cancels, and a value of 0 is turned into
-    ''' 1. An unknown number leaves Editing False and keeps focus. A known one allows saving only
-    ''' when m_Editvoucher is nonzero and the user has m_RvRight.
+    ''' 1. An unknown number leaves Editing False and, unless it is the next free one, keeps focus. A
+    ''' known one allows saving only when m_Editvoucher is nonzero and the user has m_RvRight.
     ''' </summary>
     Private Sub Txtvouno_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles Txtvouno.Validating
         If ActiveControl Is BtnExit Then Exit Sub
@@ -662,7 +662,8 @@ Nextrow:
         If Val(Txtvouno.Text) = 0 Then Txtvouno.Text = 1
         Rctdatafn.GetCASHRCT(Val(Txtvouno.Text), Trim(TxtBc.Text), Rctdata)
         If Not Rctdata.CR_EXIST Then
-            Editing = False : e.Cancel = True
+            Editing = False
+            If Val(Txtvouno.Text) <> Val(Txtvouno.Tag) Then e.Cancel = True
             ClearFlex()
             TxtCustCode.Text = "" : LblCustName.Text = "" : TxtRc.Text = "" : LblRc.Text = ""
             TxtAmt.Text = "" : TxtCheno.Text = "" : TxtCheno.Tag = ""

@@ -665,11 +665,11 @@ L0:
         ' Any non-numeric or zero entry is treated as voucher 1.
         If Val(Txtvouno.Text) = 0 Then Txtvouno.Text = "1"
         Rctdatafn.GetCHRCT(Val(Txtvouno.Text), Trim(TxtBc.Text), Rctdata)
-        ' If no receipt is found, the form switches to new-entry mode and keeps focus here.
-        ' Scatter still runs and reloads bills for the current party.
+        ' If no receipt is found, the form switches to new-entry mode and keeps focus here, unless
+        ' the number is the next free one. Scatter still runs and reloads bills for the current party.
         If Rctdata.CR_EXIST = False Then
             Editing = False
-            e.Cancel = True
+            If Val(Txtvouno.Text) <> Val(Txtvouno.Tag) Then e.Cancel = True
         Else
             Editing = True
             ' An existing voucher can be saved again only when m_Editvoucher is nonzero, and then
