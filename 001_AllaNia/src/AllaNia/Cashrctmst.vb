@@ -699,7 +699,7 @@ Nextrow:
                     TxtBc.Tag = .CR_BRID
                 End With
             End If
-            Call TxtRc_Validating(Me, Nothing)
+            Call TxtRc_Validating(Me, New System.ComponentModel.CancelEventArgs)
             Call TxtCustCode_Validating(Me, Nothing)
             ' Uses the same entry window as DtpDate_Validating. A voucher dated outside it can be
             ' viewed but not saved.
@@ -854,7 +854,7 @@ Nextbill:
         If Cusdata.AcExists Then
             LblCustName.Text = Cusdata.Acnm + " " + Cusdata.Acpl
             TxtCustCode.Tag = ""
-            If Editing = False Then TxtRc.Text = Cusdata.Adrc : TxtRc_Validating(Me, Nothing)
+            If Editing = False Then TxtRc.Text = Cusdata.Adrc : TxtRc_Validating(Me, New System.ComponentModel.CancelEventArgs)
             Get_Bills(TxtCustCode.Text, Trim(TxtBc.Text))
         Else
             e.Cancel = True

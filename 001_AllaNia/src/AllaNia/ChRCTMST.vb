@@ -724,9 +724,7 @@ L0:
 
                 End With
             End If
-            ' Called with Nothing for e. An unknown rep code then throws at e.Cancel, and the Try
-            ' here stops the remaining steps.
-            Call TxtRc_Validating(Me, Nothing)
+            Call TxtRc_Validating(Me, New System.ComponentModel.CancelEventArgs)
             Call Get_Bills(TxtCustCode.Text, Trim(TxtBc.Text))
             If DtpDate.Value < m_Sysc.AcEntryStartDate Or DtpDate.Value > m_Sysc.AcEntryEndDate Then
                 BtnSave.Enabled = False
