@@ -133,7 +133,7 @@ Public Class ChRCTMST
         ' the cheque amount, so earlier rows in grid order are filled first. For a cheque of 1000
         ' with rows of 600 and 700 both fully ticked, row one keeps 600, row two is cut to 400,
         ' and any later row is cut to 0.
-        For i = 0 To GridView1.DataRowCount
+        For i = 0 To GridView1.DataRowCount - 1
             GridView1.SetRowCellValue(i, "Slno", i + 1)
 
             If rnull(GridView1.GetRowCellValue(i, "AdjAmt")) <> 0 Then
