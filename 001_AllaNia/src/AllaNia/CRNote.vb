@@ -685,6 +685,9 @@ Nextrec:
   
     Private Sub DgvVehicle_CellEndEdit(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DgvVehicle.CellEndEdit
         On Error Resume Next
+        ' The commit writes the typed text back: a code picked with its name ("name|code") keeps
+        ' only the code, as CellValidating checked it.
+        If e.ColumnIndex = 1 AndAlso InStr(RnullS(DgvVehicle.Item(1, e.RowIndex).Value), "|") > 0 Then DgvVehicle.Item(1, e.RowIndex).Value = Split(RnullS(DgvVehicle.Item(1, e.RowIndex).Value), "|")(1)
         ' The amount is re-formatted to the configured number of decimals as soon as editing ends.
         If DgvVehicle.CurrentCell.ColumnIndex = 3 Then DgvVehicle.Item(3, e.RowIndex).Value = TransformN(rnull(DgvVehicle.Item(3, e.RowIndex).Value), 12, m_IDecpos, True)
         ' The total follows each line as it is entered: Mono's grid raises no RowValidating.
@@ -961,6 +964,7 @@ Nextrec:
 
             m_EditingRow = DgvVehicle.CurrentRow.Index
             m_EditCol = DgvVehicle.CurrentCell.ColumnIndex
+            sSrchFlg = ""
 
             If DgvVehicle.CurrentCell.ColumnIndex = 1 AndAlso TypeOf e.Control Is TextBox Then
                 ' sSrchFlg tells CellKeyDown which search F3 should open. It is cleared after one
@@ -1167,7 +1171,7 @@ Nextrec:
                         ' A failure on one bill is reported and the remaining bills are still
                         ' written.
                         RctDataFn.AddHashcol("OC", Val(TxtVou.Text), ComputerName(), slno, RnullS(Row1.Cells("billno").Value),
-                                        Row1.Cells("billdt").Value, rnull(Row1.Cells("adjamt").Value), rnull(Row1.Cells("disamt").Value), 0, 0,
+                                        Date.ParseExact(Trim(RnullS(Row1.Cells("billdt").Value)), "dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture), rnull(Row1.Cells("adjamt").Value), rnull(Row1.Cells("disamt").Value), 0, 0,
                                         Code, RnullS(Row1.Cells("avtyp").Value), rnull(Row1.Cells("avno").Value), rnull(Row1.Cells("asn").Value), Acid, Val(txtBc.Tag), Me.DbService1)
                     Catch
                         MessageBox.Show(Err.Description)
