@@ -115,6 +115,7 @@ Public Class DRNote
             ' AcUntyp is kept in the Tag for the "SC" test in CmdAdjust_Click.
             LblCabank.Tag = Acdata.AcUntyp
         Catch
+            e.Cancel = True
         End Try
     End Sub
 
@@ -660,6 +661,7 @@ NxRec:
             End If
             scatter()
         Catch
+            e.Cancel = True
         End Try
     End Sub
     Private Sub Dtpdt_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Dtpdt.Validating
@@ -1136,6 +1138,8 @@ NxRec:
             Next
             ColGrid.Tag = ""
         Catch
+            ColGrid.Tag = ""
+            MessageBox.Show(Err.Description)
         End Try
 
     End Sub
