@@ -110,7 +110,7 @@ Public Class ClassAcRctFn
         Srv.Url = m_URL
         Rslt = Srv.Add_CASHRCT(Vn, Rctdata.CR_RCTNO, Brcod, m_LogedinUser, Rctdata.HDET, Editflg, Rctdata.TDET, "SERVICE_USER", "SERVICE_PASSWORD", m_Constring)
         If Mid(Rslt, 1, 5) = "Error" Then
-            MessageBox.Show(Rslt)
+            Throw New Exception(Rslt)
         End If
     End Sub
 
@@ -119,7 +119,7 @@ Public Class ClassAcRctFn
         Srv.Url = m_URL
         Rslt = Srv.Add_CHRCT(Vn, Brcod, m_LogedinUser, Rctdata.HDET, Editflg, Rctdata.TDET, "SERVICE_USER", "SERVICE_PASSWORD", m_Constring)
         If Mid(Rslt, 1, 5) = "Error" Then
-            MessageBox.Show(Rslt)
+            Throw New Exception(Rslt)
         End If
     End Sub
 
@@ -128,7 +128,7 @@ Public Class ClassAcRctFn
         Srv.Url = m_URL
         Rslt = Srv.ADD_CHRTN(Vn, Brcod, m_LogedinUser, Editflg, Rctdata.HDET, "SERVICE_USER", "SERVICE_PASSWORD", m_Constring)
         If Mid(Rslt, 1, 5) = "Error" Then
-            MessageBox.Show(Rslt)
+            Throw New Exception(Rslt)
         End If
     End Sub
 
