@@ -77,6 +77,7 @@ Public Class ClassAcmasFn
                 Acdata.AcExists = False
             End If
         Catch ex As Exception
+            Acdata.AcExists = False
             MessageBox.Show(ex.Message + Environment.NewLine)
         End Try
     End Sub
@@ -93,6 +94,7 @@ Public Class ClassAcmasFn
                 Acdata.AcExists = False
             End If
         Catch ex As Exception
+            Acdata.AcExists = False
             MessageBox.Show(ex.Message + Environment.NewLine)
         End Try
     End Sub

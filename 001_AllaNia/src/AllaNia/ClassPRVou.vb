@@ -74,6 +74,7 @@ Public Class ClassPRVouFn
             End If
             Dt = RsDet.Tables(0)
         Catch ex As Exception
+            Rctdata.VouExists = False
             MessageBox.Show(ex.Message & Environment.NewLine)
         End Try
     End Sub
@@ -116,6 +117,7 @@ Public Class ClassPRVouFn
             End If
             Dt = RsDet.Tables(0)
         Catch ex As Exception
+            Rctdata.VouExists = False
             MessageBox.Show(ex.Message & Environment.NewLine)
         End Try
     End Sub
@@ -172,6 +174,7 @@ Public Class ClassPRVouFn
             End If
             Dt = RsDet.Tables(0)
         Catch ex As Exception
+            Rctdata.VouExists = False
             MessageBox.Show(ex.Message & Environment.NewLine)
         End Try
     End Sub
