@@ -486,8 +486,8 @@ Public Class Ledger
                         f = 1
                         Exit For
                     End If
-                    If f = 1 Then Exit For
                 Next
+                If f = 1 Then Exit For
             Next
         Catch ex As Exception
 
