@@ -327,7 +327,7 @@ Partial Public Class MainFormOLD
                 lform.Show()
             End If
         ElseIf e.ClickedItem.Name = "Branchwise_Journal_Voucher_MCR" Then
-            If ChkForm_Loaded("BRJournalvoucher") = False Then
+            If ChkForm_Loaded("BRJvouCedit") = False Then
                 Dim M As New BRJvouCedit
                 m_RvRight = True
                 M.MdiParent = Me
