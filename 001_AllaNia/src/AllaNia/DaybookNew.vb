@@ -553,7 +553,7 @@ ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         ' same change here.
         If CmbExport.SelectedIndex = 0 Then
             Me.SaveFileDialog1.DefaultExt = "xlsx"
-            Me.SaveFileDialog1.ShowDialog()
+            If Me.SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             mPath = Me.SaveFileDialog1.FileName
             ' Schflg or LedFlg chooses the exported view. With both false, GridView1 is exported.
             If Schflg = True Then
@@ -565,7 +565,7 @@ ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
             End If
         ElseIf CmbExport.SelectedIndex = 1 Then
             Me.SaveFileDialog1.DefaultExt = "xls"
-            Me.SaveFileDialog1.ShowDialog()
+            If Me.SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             mPath = Me.SaveFileDialog1.FileName
             If Schflg = True Then
                 SchView.ExportToXls(mPath)
@@ -576,7 +576,7 @@ ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
             End If
         ElseIf CmbExport.SelectedIndex = 2 Then
             Me.SaveFileDialog1.DefaultExt = "PDF"
-            Me.SaveFileDialog1.ShowDialog()
+            If Me.SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             mPath = Me.SaveFileDialog1.FileName
             If Schflg = True Then
                 SchView.ExportToPdf(mPath)
@@ -587,7 +587,7 @@ ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
             End If
         ElseIf CmbExport.SelectedIndex = 3 Then
             Me.SaveFileDialog1.DefaultExt = "Docx"
-            Me.SaveFileDialog1.ShowDialog()
+            If Me.SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             mPath = Me.SaveFileDialog1.FileName
             If Schflg = True Then
                 SchView.ExportToDocx(mPath)
@@ -598,7 +598,7 @@ ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
             End If
         ElseIf CmbExport.SelectedIndex = 4 Then
             Me.SaveFileDialog1.DefaultExt = "HTML"
-            Me.SaveFileDialog1.ShowDialog()
+            If Me.SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             mPath = Me.SaveFileDialog1.FileName
             If Schflg = True Then
                 SchView.ExportToHtml(mPath)
@@ -609,7 +609,7 @@ ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
             End If
         ElseIf CmbExport.SelectedIndex = 5 Then
             Me.SaveFileDialog1.DefaultExt = "CSV"
-            Me.SaveFileDialog1.ShowDialog()
+            If Me.SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             mPath = Me.SaveFileDialog1.FileName
             If Schflg = True Then
                 SchView.ExportToCsv(mPath)
@@ -620,7 +620,7 @@ ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
             End If
         ElseIf CmbExport.SelectedIndex = 6 Then
             Me.SaveFileDialog1.DefaultExt = "RTF"
-            Me.SaveFileDialog1.ShowDialog()
+            If Me.SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             mPath = Me.SaveFileDialog1.FileName
             If Schflg = True Then
                 SchView.ExportToRtf(mPath)
@@ -631,7 +631,7 @@ ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
             End If
         ElseIf CmbExport.SelectedIndex = 7 Then
             Me.SaveFileDialog1.DefaultExt = "MHT"
-            Me.SaveFileDialog1.ShowDialog()
+            If Me.SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             mPath = Me.SaveFileDialog1.FileName
             If Schflg = True Then
                 SchView.ExportToMht(mPath)
@@ -642,7 +642,7 @@ ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
             End If
         ElseIf CmbExport.SelectedIndex = 8 Then
             Me.SaveFileDialog1.DefaultExt = "TXT"
-            Me.SaveFileDialog1.ShowDialog()
+            If Me.SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             mPath = Me.SaveFileDialog1.FileName
             If Schflg = True Then
                 SchView.ExportToText(mPath)

@@ -354,7 +354,7 @@ Public Class SampleItemList
         If CmbExport.SelectedIndex = 0 Then
             ' DefaultExt is added only when the typed name has no extension.
             SaveFileDialog1.DefaultExt = "xlsx"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             FileName = SaveFileDialog1.FileName
             If SaveFileDialog1.FileName = "ItemList" Then Exit Sub
             ' The CmbView index maps to a view as in GridV: 0 grid, 1 card, anything else layout.
@@ -367,7 +367,7 @@ Public Class SampleItemList
             End If
         ElseIf CmbExport.SelectedIndex = 1 Then
             SaveFileDialog1.DefaultExt = "xls"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             FileName = SaveFileDialog1.FileName
             If SaveFileDialog1.FileName = "ItemList" Then Exit Sub
             If CmbView.SelectedIndex = 0 Then
@@ -379,7 +379,7 @@ Public Class SampleItemList
             End If
         ElseIf CmbExport.SelectedIndex = 2 Then
             SaveFileDialog1.DefaultExt = "PDF"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             FileName = SaveFileDialog1.FileName
             If SaveFileDialog1.FileName = "ItemList" Then Exit Sub
             If CmbView.SelectedIndex = 0 Then
@@ -391,7 +391,7 @@ Public Class SampleItemList
             End If
         ElseIf CmbExport.SelectedIndex = 3 Then
             SaveFileDialog1.DefaultExt = "Docx"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             FileName = SaveFileDialog1.FileName
             If SaveFileDialog1.FileName = "ItemList" Then Exit Sub
             If CmbView.SelectedIndex = 0 Then
@@ -403,7 +403,7 @@ Public Class SampleItemList
             End If
         ElseIf CmbExport.SelectedIndex = 4 Then
             SaveFileDialog1.DefaultExt = "HTML"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             FileName = SaveFileDialog1.FileName
             If SaveFileDialog1.FileName = "ItemList" Then Exit Sub
             If CmbView.SelectedIndex = 0 Then
@@ -415,7 +415,7 @@ Public Class SampleItemList
             End If
         ElseIf CmbExport.SelectedIndex = 5 Then
             SaveFileDialog1.DefaultExt = "CSV"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             FileName = SaveFileDialog1.FileName
             If SaveFileDialog1.FileName = "ItemList" Then Exit Sub
             If CmbView.SelectedIndex = 0 Then
@@ -427,7 +427,7 @@ Public Class SampleItemList
             End If
         ElseIf CmbExport.SelectedIndex = 6 Then
             SaveFileDialog1.DefaultExt = "RTF"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             FileName = SaveFileDialog1.FileName
             If SaveFileDialog1.FileName = "ItemList" Then Exit Sub
             If CmbView.SelectedIndex = 0 Then
@@ -439,7 +439,7 @@ Public Class SampleItemList
             End If
         ElseIf CmbExport.SelectedIndex = 7 Then
             SaveFileDialog1.DefaultExt = "MHT"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             FileName = SaveFileDialog1.FileName
             If SaveFileDialog1.FileName = "ItemList" Then Exit Sub
             If CmbView.SelectedIndex = 0 Then
@@ -451,7 +451,7 @@ Public Class SampleItemList
             End If
         ElseIf CmbExport.SelectedIndex = 8 Then
             SaveFileDialog1.DefaultExt = "TXT"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             FileName = SaveFileDialog1.FileName
             If SaveFileDialog1.FileName = "ItemList" Then Exit Sub
             If CmbView.SelectedIndex = 0 Then
