@@ -133,9 +133,9 @@ Partial Public Class JOBISSUE
 
                     Totqty += rnull(KtFlex1.TextMatrix(i, 3)) + rnull(KtFlex1.TextMatrix(i, 5))
                     Pamount = rnull(KtFlex1.TextMatrix(i, 16))
-                    ' With m_Incl = 1, column 16 includes tax (column 6) and cess (column 19),
+                    ' With m_Incl = 1, column 16 includes tax (column 9) and cess (column 19),
                     ' which are stripped, e.g. 118 at 18% tax and 0 cess gives 100.
-                    If m_Incl = 1 Then Pamount = Round(Pamount / (100 + rnull(KtFlex1.TextMatrix(i, 6)) + rnull(KtFlex1.TextMatrix(i, 19))) * 100, m_IDecpos)
+                    If m_Incl = 1 Then Pamount = Round(Pamount / (100 + rnull(KtFlex1.TextMatrix(i, 9)) + rnull(KtFlex1.TextMatrix(i, 19))) * 100, m_IDecpos)
                     Ramount = rnull(KtFlex1.TextMatrix(i, 3)) * Pamount
                     ' TaxAmt is reset to 0 per row, so the discount column 13 and TotDis always
                     ' stay 0.
