@@ -259,9 +259,11 @@ Partial Public Class JOBBILL
 
     End Sub
 
+    Private mExitConfirmed As Boolean = False
+
     Private Sub SpRct_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
-        If MsgBox("Do You Want to Exit", vbQuestion + vbYesNo + vbDefaultButton2) = vbYes Then
+        If mExitConfirmed OrElse MsgBox("Do You Want to Exit", vbQuestion + vbYesNo + vbDefaultButton2) = vbYes Then
             ' Each display line is padded with spaces and then cut to exactly 20 characters.
             PoleDisplay(Mid("       COUNTER" & StrDup(20, " "), 1, 20) & Mid("       CLOSED" & StrDup(20, " "), 1, 20))
             Me.AutoValidate = Windows.Forms.AutoValidate.Disable
@@ -283,8 +285,9 @@ Partial Public Class JOBBILL
                 TxtCrCode.Focus()
             Else
                 If MsgBox("Do You Want to Exit", vbQuestion + vbYesNo + vbDefaultButton2) = vbYes Then
-                    ' Close raises FormClosing, which asks for its own confirmation before
-                    ' closing.
+                    ' Close raises FormClosing, which does not ask again once the exit is
+                    ' confirmed here.
+                    mExitConfirmed = True
                     Me.Close()
                 Else
                 End If
