@@ -238,9 +238,10 @@ Partial Public Class JOBISSUE
             Exit Sub
         End If
         ' BtnCashOk runs only when printing is enabled, meaning the job is not flagged "B". The
-        ' report is still produced either way.
+        ' report is produced either way, unless that save fails.
         If BtnPrint.Enabled = True Then
             BtnCashOk_Click(Me, Nothing)
+            If Len(Trim(Mid(Billdata.Billno, 1, 2))) = 0 Then Exit Sub
         End If
         View_Bill(TxtJob.Text, txtBranch.Text)
         ' The form is cleared after the report call, so the job number must be passed before this

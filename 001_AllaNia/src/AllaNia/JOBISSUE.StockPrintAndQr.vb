@@ -300,9 +300,11 @@ Partial Public Class JOBISSUE
             Exit Sub
         End If
         BtnPrint.Enabled = False
-        ' The job is saved through the cash OK path before it is printed. The form is cleared only
+        ' The job is saved through the cash OK path before it is printed. A failed save leaves the
+        ' bill number blank, and the entry then stays on the screen. The form is cleared only
         ' after View_Bill returns.
         BtnCashOk_Click(Me, Nothing)
+        If Len(Trim(Mid(Billdata.Billno, 1, 2))) = 0 Then BtnPrint.Enabled = True : Exit Sub
         View_Bill(TxtJob.Text, txtBranch.Text)
 
         ClearAll()
