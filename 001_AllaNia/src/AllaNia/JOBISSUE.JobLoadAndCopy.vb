@@ -212,6 +212,8 @@ Partial Public Class JOBISSUE
                 ' One copy per call, uncollated, pages 1 to 999.
                 Crpt.PrintToPrinter(1, False, 1, 999)
             Next
+            Crpt.Close()
+            Crpt.Dispose()
         Else
             objf.CrptV.ReportSource = Crpt
             objf.Show()
