@@ -1,0 +1,72 @@
+Imports allaNia
+
+''' <summary>Faults of job billing and job issue. Codes start with H7 so no other test meets them.</summary>
+Public Class JobAndOrderFaultTests
+    Private Shared Sub Exec(ParamArray sqls() As String)
+        Dim Srv As New DBService.DBService With {.Url = m_URL}
+        For Each s In sqls
+            Assert.True(Srv.fbUPDAquery(m_Constring, s, "", ""), s)
+        Next
+    End Sub
+
+    ''' <summary>Product code selling at rate with tax percent tax, with 10 in stock at HO costing cost.</summary>
+    Private Shared Sub Product(code As String, rate As Double, tax As Double, cost As Double)
+        Exec("insert into promas (pm_cod, pm_nm, pm_un, pm_srt, pm_mrp, pm_tps) select '" & code & "', 'ITEM " & code & "', 1, " & rate & ", " & rate & ", " & tax & " where not exists (select 1 from promas where pm_cod = '" & code & "')",
+             "insert into stomas (st_cod, st_pmid, st_brcod, st_qty, st_nrt, st_srt, st_mrp, st_dt) select pm_cod, pm_id, 'HO', 10, " & cost & ", " & rate & ", " & rate & ", now() from promas where pm_cod = '" & code & "' and not exists (select 1 from stomas where st_cod = '" & code & "')")
+    End Sub
+
+    <Fact>
+    Public Sub Tax_inclusive_rates_lose_their_tax_percent_in_job_billing_and_job_issue()
+        Ui.Run(Sub()
+                   Dim m = T2.Admin()
+                   Product("H7INC", 110, 10, 11)
+                   Dim incl = m_Incl
+                   ' The company's rates include tax.
+                   m_Incl = "1"
+                   Try
+                       m.JobBillingToolStripMenuItem.PerformClick()
+                       Dim b = m.MdiChildren.OfType(Of JOBBILL)().Last()
+                       b.TxtRc.Text = "R01"
+                       b.TxtCrCode.Text = "C001"
+                       T2.Cell(b.KtFlex1, 1, 1, "H7INC")
+                       T2.Cell(b.KtFlex1, 1, 3, "1")
+                       ' 110 with 10% tax in it is 100 before tax.
+                       Assert.Equal(100.0, Val(b.KtFlex1.get_TextMatrix(1, 10)))
+                       CloseAll()
+                       m.JobIssueToolStripMenuItem.PerformClick()
+                       Dim f = m.MdiChildren.OfType(Of JOBISSUE)().Last()
+                       f.TxtCrCode.Text = "C001"
+                       T2.Cell(f.KtFlex1, 1, 1, "H7INC")
+                       T2.Cell(f.KtFlex1, 1, 3, "3")
+                       ' The material costs 11 with its 10% tax, 10 before tax.
+                       Assert.Equal(30.0, Val(f.Lbltot.Text))
+                       CloseAll()
+                   Finally
+                       m_Incl = incl
+                   End Try
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub A_job_issue_whose_save_is_refused_stays_on_the_screen()
+        Ui.Run(Sub()
+                   Dim m = T2.Admin()
+                   Product("H7NAIL", 20, 0, 5)
+                   m.JobIssueToolStripMenuItem.PerformClick()
+                   Dim f = m.MdiChildren.OfType(Of JOBISSUE)().Last()
+                   f.TxtRc.Text = "R01"
+                   f.TxtCrCode.Text = "C001"
+                   T2.Cell(f.KtFlex1, 1, 1, "H7NAIL")
+                   T2.Cell(f.KtFlex1, 1, 3, "3")
+                   f.ChkPrint.Checked = False
+                   Dim viewers = Application.OpenForms.OfType(Of Rpt_Viewer)().Count()
+                   ' No job is picked, so the save is refused.
+                   f.BtnPrint.PerformClick()
+                   Assert.Equal("Error job number not given", Ui.LastMessage())
+                   Assert.Equal("H7NAIL", f.KtFlex1.get_TextMatrix(1, 1))
+                   Assert.Equal(15.0, Val(f.LblNet.Text))
+                   Assert.Equal(viewers, Application.OpenForms.OfType(Of Rpt_Viewer)().Count())
+                   CloseAll()
+               End Sub)
+    End Sub
+End Class
