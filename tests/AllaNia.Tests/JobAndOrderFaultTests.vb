@@ -35,7 +35,6 @@ Public Class JobAndOrderFaultTests
                        CloseAll()
                        m.JobIssueToolStripMenuItem.PerformClick()
                        Dim f = m.MdiChildren.OfType(Of JOBISSUE)().Last()
-                       f.TxtCrCode.Text = "C001"
                        T2.Cell(f.KtFlex1, 1, 1, "H7INC")
                        T2.Cell(f.KtFlex1, 1, 3, "3")
                        ' The material costs 11 with its 10% tax, 10 before tax.
@@ -52,19 +51,24 @@ Public Class JobAndOrderFaultTests
         Ui.Run(Sub()
                    Dim m = T2.Admin()
                    Product("H7NAIL", 20, 0, 5)
+                   Exec("insert into jobmas (jm_no, jm_dt, jm_accod, jm_acid, jm_rmcod, jm_lpodt, jm_des, jm_qty, jm_rate, jm_brcod, jm_brid, jm_usr) " &
+                        "select 'H7-J1', now(), 'C001', ac_id, 'R01', now(), 'SHELF', 1, 100, 'HO', br_id, 'ADMIN' from acmas, brmas where ac_cod = 'C001' and br_cod = 'HO' " &
+                        "and not exists (select 1 from jobmas where jm_no = 'H7-J1')")
                    m.JobIssueToolStripMenuItem.PerformClick()
                    Dim f = m.MdiChildren.OfType(Of JOBISSUE)().Last()
-                   f.TxtRc.Text = "R01"
-                   f.TxtCrCode.Text = "C001"
+                   Assert.False(TypeIn(f.TxtJob, "H7-J1"))
+                   ' Two lines of 8 each pass the 10 in stock, together they don't.
                    T2.Cell(f.KtFlex1, 1, 1, "H7NAIL")
-                   T2.Cell(f.KtFlex1, 1, 3, "3")
+                   T2.Cell(f.KtFlex1, 1, 3, "8")
+                   T2.Cell(f.KtFlex1, 2, 1, "H7NAIL")
+                   T2.Cell(f.KtFlex1, 2, 3, "8")
                    f.ChkPrint.Checked = False
                    Dim viewers = Application.OpenForms.OfType(Of Rpt_Viewer)().Count()
-                   ' No job is picked, so the save is refused.
                    f.BtnPrint.PerformClick()
-                   Assert.Equal("Error job number not given", Ui.LastMessage())
+                   Assert.Contains("Stock not available", Ui.LastMessage())
+                   ' The lines stay for the user to correct, and nothing is printed.
                    Assert.Equal("H7NAIL", f.KtFlex1.get_TextMatrix(1, 1))
-                   Assert.Equal(15.0, Val(f.LblNet.Text))
+                   Assert.Equal(80.0, Val(f.LblNet.Text))
                    Assert.Equal(viewers, Application.OpenForms.OfType(Of Rpt_Viewer)().Count())
                    CloseAll()
                End Sub)
