@@ -73,4 +73,31 @@ Public Class JobAndOrderFaultTests
                    CloseAll()
                End Sub)
     End Sub
+    <Fact>
+    Public Sub Job_billing_checks_the_paying_accounts_credit_limit_against_its_own_balance()
+        Ui.Run(Sub()
+                   Dim m = T2.Admin()
+                   Product("H7CARD", 110, 0, 50)
+                   ' A credit account that already owes 5000 against a limit of 1000.
+                   T2.Account("H7SD", "H7 CREDIT PARTY", "SD")
+                   Exec("update acaddress set ad_crllimit = 1000 where ad_acid = (select ac_id from acmas where ac_cod = 'H7SD')")
+                   If Val(Q("select count(*) from ledger where le_cod = 'H7SD'").Rows(0)(0)) = 0 Then T2.PostJv(New Date(2026, 12, 1), "H7 DEBT", "H7SD", "5000", "0", "CASH", "0", "5000")
+                   ' A cashier branch takes the payment in the payment panel.
+                   Exec("update brmas set br_cashier = 1 where br_cod = 'HO'")
+                   Try
+                       m.JobBillingToolStripMenuItem.PerformClick()
+                       Dim b = m.MdiChildren.OfType(Of JOBBILL)().Last()
+                       b.TxtRc.Text = "R01"
+                       T2.Cell(b.KtFlex1, 1, 1, "H7CARD")
+                       T2.Cell(b.KtFlex1, 1, 3, "2")
+                       b.BtnPrint.PerformClick()
+                       Assert.True(b.AltCash.Visible)
+                       Assert.True(TypeIn(b.TxtSod, "H7SD"))
+                       Assert.StartsWith("Outsanding Limit Exceeds - Outsanding is 5220.00", Ui.LastMessage())
+                       CloseAll()
+                   Finally
+                       Exec("update brmas set br_cashier = 0 where br_cod = 'HO'")
+                   End Try
+               End Sub)
+    End Sub
 End Class
