@@ -80,13 +80,13 @@ Partial Public Class BillEdit
             Exit Sub
         Else
             ' A zero credit limit means no limit, so the balance lookup is skipped. Otherwise the
-            ' outstanding balance for the account in TxtCrCode, on the current date and branch,
+            ' outstanding balance for the account in TxtSod, on the current date and branch,
             ' plus this bill's net must stay within the limit. For example, 9,500 outstanding plus
             ' an 800 bill gives 10,300, which is rejected against a 10,000 limit and keeps focus
             ' here.
             If Cusdata.Adcrllimit <> 0 Then
                 Dim Cramt As Double
-                Cramt = DbService1.fDGetbalance(m_Constring, Trim(TxtCrCode.Text), Format(m_Date, "yyyy-MM-dd"), Trim(txtBranch.Text), "<SERVICE_USER>", "<SERVICE_PASSWORD>")
+                Cramt = DbService1.fDGetbalance(m_Constring, Trim(TxtSod.Text), Format(m_Date, "yyyy-MM-dd"), Trim(txtBranch.Text), "<SERVICE_USER>", "<SERVICE_PASSWORD>")
                 Cramt += Val(LblNet.Text)
                 If Cramt > Cusdata.Adcrllimit Then
                     MsgBox("Outsanding Limit Exceeds - Outsanding is " & Trim(TransformN(Cramt, 12, m_IDecpos)) & " Limit is " & Trim(TransformN(Cusdata.Adcrllimit, 12, m_IDecpos)))

@@ -300,7 +300,7 @@ Partial Public Class DCtoInv
             Else
                 Dim O_B As Double
                 If Cusdata.Adcrllimit <> 0 Then
-                    O_B = DbService1.fDGetbalance(m_Constring, Trim(TxtCrCode.Text), Format(m_Date, "yyyy-MM-dd"), Trim(txtBranch.Text), "app_user", "<password>")
+                    O_B = DbService1.fDGetbalance(m_Constring, Trim(TxtSod.Text), Format(m_Date, "yyyy-MM-dd"), Trim(txtBranch.Text), "app_user", "<password>")
                     ' The balance already owed plus this bill's net is compared with the credit
                     ' limit. For example, 8000 owed plus a 2500 bill gives 10500, which is
                     ' rejected against a 10000 limit. A limit of 0 skips the check.

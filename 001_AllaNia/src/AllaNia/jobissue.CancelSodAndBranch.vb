@@ -189,7 +189,7 @@ Partial Public Class JOBISSUE
                 ' A limit of zero means the account has no outstanding limit, so the balance check
                 ' runs only when a limit is set.
                 If Cusdata.Adcrllimit <> 0 Then
-                    newbal = DbService1.fDGetbalance(m_Constring, Trim$(TxtCrCode.Text), Format(m_Date, "yyyy-MM-dd"), Trim$(txtBranch.Text), "YOUR_SERVICE_USER", "YOUR_SERVICE_PASSWORD")
+                    newbal = DbService1.fDGetbalance(m_Constring, Trim$(TxtSod.Text), Format(m_Date, "yyyy-MM-dd"), Trim$(txtBranch.Text), "YOUR_SERVICE_USER", "YOUR_SERVICE_PASSWORD")
                     ' The projected outstanding is the fetched balance plus this bill's net. For
                     ' example, 4,000 + 1,500 = 5,500 against a limit of 5,000 is rejected, and
                     ' focus stays in the field.
