@@ -352,6 +352,7 @@ Partial Public Class BRJVMCRXgrid
             GridView2.Columns("CrAmount").DisplayFormat.FormatString = "N" & Trim(Str(m_IDecpos))
             GridView2.Columns("CrAmount").Width = 40
             Dim AmtCol As DevExpress.XtraGrid.Columns.GridColumn = GridView2.Columns("CrAmount")
+            GridView2.GroupSummary.Clear()
             Dim item1 As New DevExpress.XtraGrid.GridGroupSummaryItem()
             item1.FieldName = "CrAmount"
             item1.SummaryType = DevExpress.Data.SummaryItemType.Sum

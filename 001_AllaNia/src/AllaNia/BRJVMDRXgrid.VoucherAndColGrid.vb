@@ -173,6 +173,7 @@ Partial Public Class BRJVMDRXgrid
             GridView2.Columns("DrAmount").DisplayFormat.FormatString = "N" & Trim(Str(m_IDecpos))
             GridView2.Columns("DrAmount").Width = 40
             Dim AmtCol As DevExpress.XtraGrid.Columns.GridColumn = GridView2.Columns("DrAmount")
+            GridView2.GroupSummary.Clear()
             Dim item1 As New DevExpress.XtraGrid.GridGroupSummaryItem()
             item1.FieldName = "DrAmount"
             item1.SummaryType = DevExpress.Data.SummaryItemType.Sum

@@ -113,6 +113,7 @@ Partial Public Class BRMDRVOUXgrid
             GridView2.Columns("DrAmount").DisplayFormat.FormatString = "N" & Trim(Str(m_IDecpos))
             GridView2.Columns("DrAmount").Width = 40
 
+            GridView2.GroupSummary.Clear()
             Dim gi_drAmount As New DevExpress.XtraGrid.GridGroupSummaryItem
             gi_drAmount.FieldName = "DrAmount"
             gi_drAmount.SummaryType = DevExpress.Data.SummaryItemType.Sum

@@ -365,6 +365,7 @@ br1:
             GridView2.Columns("CrAmount").DisplayFormat.FormatString = "N" & Trim(Str(Module1.m_IDecpos))
             GridView2.Columns("CrAmount").Width = 40
 
+            GridView2.GroupSummary.Clear()
             ' Debit and credit each get a group summary and a column footer sum, so group and
             ' overall totals stay consistent.
             Dim gc As New DevExpress.XtraGrid.GridGroupSummaryItem()

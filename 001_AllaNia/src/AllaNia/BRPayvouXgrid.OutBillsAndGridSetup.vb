@@ -285,6 +285,7 @@ skip:
                 .Columns("DrAmount").DisplayFormat.FormatString = "N" & Trim(Str(m_IDecpos))
                 .Columns("DrAmount").Width = 40
 
+                Me.GridView2.GroupSummary.Clear()
                 Dim OrderValueGridItem As New DevExpress.XtraGrid.GridGroupSummaryItem()
                 OrderValueGridItem.FieldName = "DrAmount"
                 OrderValueGridItem.SummaryType = DevExpress.Data.SummaryItemType.Sum
