@@ -344,6 +344,7 @@ Nextrow:
             GridView1.OptionsSelection.MultiSelect = True
             GridView1.OptionsSelection.CheckBoxSelectorField = "Sel"
 
+            GridView1.GroupSummary.Clear()
             Dim sum1 As GridGroupSummaryItem = New GridGroupSummaryItem()
 
             sum1.FieldName = "Balance"

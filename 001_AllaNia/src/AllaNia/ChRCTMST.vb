@@ -345,6 +345,7 @@ L0:
             GridView1.OptionsSelection.MultiSelectMode = DevExpress.XtraGrid.Views.Grid.GridMultiSelectMode.CheckBoxRowSelect
             GridView1.OptionsSelection.MultiSelect = True
             GridView1.OptionsSelection.CheckBoxSelectorField = "Sel"
+            GridView1.GroupSummary.Clear()
             ' Each summary is added twice, as a group footer item and as the column footer item.
             ' BtnSave reads the column footer value for AdjAmt.
             Dim SumDef1 As New DevExpress.XtraGrid.GridGroupSummaryItem

@@ -179,6 +179,7 @@ Public Class ChequeRtn
             GridView1.Columns("VouSn").Visible = False
 
 
+            GridView1.GroupSummary.Clear()
             Dim Gsum As New DevExpress.XtraGrid.GridGroupSummaryItem()
             Gsum.FieldName = "Amount"
             Gsum.SummaryType = DevExpress.Data.SummaryItemType.Sum
