@@ -61,6 +61,7 @@ Public Class GPCUS
     Private Sub BtnOk_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnOk.Click
         BtnOk.Enabled = False
         GridView1.Columns.Clear()
+        GridView1.GroupSummary.Clear()
         GridControl1.DataSource = Nothing
         M_Dt = New DataTable
         Ledflg = False

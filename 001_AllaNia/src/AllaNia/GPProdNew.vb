@@ -57,6 +57,7 @@ Public Class GPProdNew
     Private Sub BtnOk_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnOk.Click
         BtnOk.Enabled = False
         GridView1.Columns.Clear()
+        GridView1.GroupSummary.Clear()
         GridControl1.DataSource = Nothing
         M_Dt = New DataTable
         Csrdatafn.GetProGp(DtpFr.Value, DtPto.Value, M_Dt, Trim(txtBc.Text))

@@ -57,6 +57,7 @@ Public Class Salesmanwise
     Private Sub BtnOk_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnOk.Click
         BtnOk.Enabled = False
         GridView1.Columns.Clear()
+        GridView1.GroupSummary.Clear()
         GridControl1.DataSource = Nothing
         M_Dt = New DataTable
         Csrdatafn.GetSalesSummary(DtpFr.Value, DtPto.Value, Trim(txtBc.Text), M_Dt)

@@ -58,6 +58,7 @@ Public Class TypewiseSales
     Private Sub BtnOk_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnOk.Click
         BtnOk.Enabled = False
         GridView1.Columns.Clear()
+        GridView1.GroupSummary.Clear()
         GridControl1.DataSource = Nothing
         M_Dt = New DataTable
         DetdataFn.GetTypewiseSalesReg(Format(DtpFr.Value, "yyyy-MM-dd"), Format(DtPto.Value, "yyyy-MM-dd"), Trim(txtBc.Text), M_Dt, DbService1)
