@@ -117,6 +117,7 @@ Public Class LoyaltyLedger
         GridView1.Columns("Balance").AppearanceCell.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Far
         GridView1.Columns("Balance").DisplayFormat.FormatType = DevExpress.Utils.FormatType.Numeric
         GridView1.Columns("Balance").DisplayFormat.FormatString = "N" & Trim(Str(m_IDecpos))
+        GridView1.GroupSummary.Clear()
         'Create a new item.
         Dim item As New DevExpress.XtraGrid.GridGroupSummaryItem()
         item.FieldName = "Points"

@@ -145,6 +145,7 @@ Public Class ProIncExp
                 GridView1.Columns("Expense").AppearanceCell.TextOptions.HAlignment = HorzAlignment.Far
                 GridView1.Columns("ProfitCentre").Width = 150
 
+                GridView1.GroupSummary.Clear()
                 Dim summaryItem As GridGroupSummaryItem = New GridGroupSummaryItem()
                 summaryItem.FieldName = "Income"
                 summaryItem.SummaryType = SummaryItemType.Sum
@@ -316,6 +317,7 @@ Public Class ProIncExp
         LedView.Columns("Income").AppearanceHeader.TextOptions.HAlignment = HorzAlignment.Far
         LedView.OptionsPrint.RtfPageHeader = m_sFirm & vbCrLf & "Profit Centere Report Detailed of Bill No. " & LedCode
 
+        LedView.GroupSummary.Clear()
         Dim summaryItem1 As GridGroupSummaryItem = New GridGroupSummaryItem()
         summaryItem1.FieldName = "Expense"
         summaryItem1.SummaryType = SummaryItemType.Sum

@@ -342,6 +342,7 @@ Public Class SCHNew
         Dim j As Integer = 0
         SchView.Columns.Clear()
         GridControl1.DataSource = Ldt
+        SchView.GroupSummary.Clear()
         Dim svi As GridGroupSummaryItem = New GridGroupSummaryItem()
 
         svi.FieldName = "Debit"

@@ -367,6 +367,7 @@ Public Class StockStatementNEW
                 '---------------------------------------------------------------------------
                 ' ADDING SUMMARY ITEMS TO A GROUP 
                 '---------------------------------------------------------------------------
+                GridView1.GroupSummary.Clear()
                 Dim itemOpening As New GridGroupSummaryItem                     ' object for the Total summary (all rows)
                 ' Cost summaries are added only when m_ShowCost is exactly 1.
                 If m_ShowCost = 1 Then
@@ -587,6 +588,7 @@ Public Class StockStatementNEW
         LedView.Columns("Balance").AppearanceHeader.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Far
 
         LedView.OptionsPrint.RtfPageHeader = m_sFirm & vbCrLf & "Stock Ledger  Date:" & Format(DtpFr.Value, "dd/MM/yyyy") & " - " & Format(DtPto.Value, "")
+        LedView.GroupSummary.Clear()
         Dim ItemRcpt As New GridGroupSummaryItem
         Dim ItemIssue As New GridGroupSummaryItem
         With ItemRcpt                                            '  Total receipts summary

@@ -208,6 +208,7 @@ Public Class SupPayNew
         GridView1.Appearance.GroupFooter.ForeColor = System.Drawing.Color.MidnightBlue
         Me.GridView1.OptionsPrint.PrintHeader = True
         Me.GridView1.OptionsPrint.AutoWidth = True
+        Me.GridView1.GroupSummary.Clear()
         ' Group summaries show only when the user groups the grid. The column footer totals below
         ' always show.
         Dim item As New DevExpress.XtraGrid.GridGroupSummaryItem()

@@ -206,6 +206,7 @@ Public Class UnAdjPay
 
         GridView1.OptionsPrint.PrintHeader = True
         GridView1.OptionsPrint.AutoWidth = True
+        GridView1.GroupSummary.Clear()
         Dim gs As New DevExpress.XtraGrid.GridGroupSummaryItem()
         gs.FieldName = "s_dr"
         gs.SummaryType = DevExpress.Data.SummaryItemType.Sum

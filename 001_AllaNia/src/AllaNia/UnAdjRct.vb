@@ -190,6 +190,7 @@ Public Class UnAdjRct
             GridView1.Appearance.GroupFooter.ForeColor = Color.MidnightBlue
             GridView1.OptionsPrint.PrintHeader = True
             GridView1.OptionsPrint.AutoWidth = True
+            GridView1.GroupSummary.Clear()
             Dim item1 As New DevExpress.XtraGrid.GridGroupSummaryItem
             item1.FieldName = "s_dr"
             item1.SummaryType = DevExpress.Data.SummaryItemType.Sum
