@@ -189,6 +189,7 @@ Partial Public Class Pquery
             GridBrstock.Columns("UOM").Width = 50
             GridBrstock.Columns("BranchCode").Width = 50
 
+            GridBrstock.GroupSummary.Clear()
             ' Sums Stock within each group and shows it in the Stock column's group footer.
             Dim item As New DevExpress.XtraGrid.GridGroupSummaryItem
             item.FieldName = "Stock"

@@ -80,6 +80,7 @@ Partial Public Class Pquery
             GridView1.Columns("Amount").Visible = False
             GridView1.Columns("HId").Visible = False
 
+            Me.GridView1.GroupSummary.Clear()
             Dim gridGroupSummaryItem1 As New DevExpress.XtraGrid.GridGroupSummaryItem
             gridGroupSummaryItem1.FieldName = "Receipt"
             gridGroupSummaryItem1.SummaryType = DevExpress.Data.SummaryItemType.Sum

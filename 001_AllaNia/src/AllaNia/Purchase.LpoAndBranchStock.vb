@@ -17,6 +17,7 @@ Partial Public Class Purchase
             GridBrstock.Columns("Branch").Width = 250
             GridBrstock.Columns("UOM").Width = 50
             GridBrstock.Columns("BranchCode").Width = 50
+            GridBrstock.GroupSummary.Clear()
             ' Adds a Stock sum to each group footer, and a "Total:" grand total below.
             Dim item2 As New DevExpress.XtraGrid.GridGroupSummaryItem()
             item2.FieldName = "Stock"

@@ -282,6 +282,7 @@ Partial Public Class Purchase
                     End If
                 Next
             End If
+            GridView1.GroupSummary.Clear()
             gls = New DevExpress.XtraGrid.GridGroupSummaryItem()
             gls.FieldName = "Receipt"
             gls.SummaryType = DevExpress.Data.SummaryItemType.Sum

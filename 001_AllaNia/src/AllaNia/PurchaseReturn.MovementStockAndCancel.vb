@@ -56,6 +56,7 @@ Partial Public Class PurchaseReturn
                 .Item("Amount").Visible = False
                 .Item("HId").Visible = False
 
+                GridView1.GroupSummary.Clear()
                 ' Group summaries appear in each group footer under Receipt, Issue and Amount. The
                 ' column SummaryItem lines set the grid footer totals.
                 Dim itemSum As New DevExpress.XtraGrid.GridGroupSummaryItem()
@@ -176,6 +177,7 @@ Partial Public Class PurchaseReturn
                 .Item("BranchCode").Width = 50
 
 
+                GridBrstock.GroupSummary.Clear()
                 Dim itemSum0 As New DevExpress.XtraGrid.GridGroupSummaryItem()
                 itemSum0.FieldName = "Stock"
                 itemSum0.SummaryType = DevExpress.Data.SummaryItemType.Sum
