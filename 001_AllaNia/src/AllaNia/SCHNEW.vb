@@ -702,7 +702,7 @@ Public Class SCHNew
         ' Mht, Text. Reordering the items changes which format is written.
         If CmbExport.SelectedIndex = 0 Then
             SaveFileDialog1.DefaultExt = "xlsx"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             FileName = SaveFileDialog1.FileName
             If Schflg Then
                 SchView.ExportToXlsx(FileName)
@@ -716,7 +716,7 @@ Public Class SCHNew
 
         ElseIf CmbExport.SelectedIndex = 1 Then
             SaveFileDialog1.DefaultExt = "xls"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             FileName = SaveFileDialog1.FileName
             If Schflg Then
                 SchView.ExportToXls(FileName)
@@ -730,7 +730,7 @@ Public Class SCHNew
 
         ElseIf CmbExport.SelectedIndex = 2 Then
             SaveFileDialog1.DefaultExt = "PDF"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             FileName = SaveFileDialog1.FileName
             If Schflg Then
                 SchView.ExportToPdf(FileName)
@@ -744,7 +744,7 @@ Public Class SCHNew
 
         ElseIf CmbExport.SelectedIndex = 3 Then
             SaveFileDialog1.DefaultExt = "Docx"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             FileName = SaveFileDialog1.FileName
             If Schflg Then
                 SchView.ExportToDocx(FileName)
@@ -759,7 +759,7 @@ Public Class SCHNew
 
         ElseIf CmbExport.SelectedIndex = 4 Then
             SaveFileDialog1.DefaultExt = "HTML"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             FileName = SaveFileDialog1.FileName
             If Schflg Then
                 SchView.ExportToHtml(FileName)
@@ -773,7 +773,7 @@ Public Class SCHNew
 
         ElseIf CmbExport.SelectedIndex = 5 Then
             SaveFileDialog1.DefaultExt = "CSV"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             FileName = SaveFileDialog1.FileName
             If Schflg Then
                 SchView.ExportToCsv(FileName)
@@ -788,7 +788,7 @@ Public Class SCHNew
 
         ElseIf CmbExport.SelectedIndex = 6 Then
             SaveFileDialog1.DefaultExt = "RTF"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             FileName = SaveFileDialog1.FileName
             If Schflg Then
                 SchView.ExportToRtf(FileName)
@@ -802,7 +802,7 @@ Public Class SCHNew
 
         ElseIf CmbExport.SelectedIndex = 7 Then
             SaveFileDialog1.DefaultExt = "MHT"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             FileName = SaveFileDialog1.FileName
             If Schflg Then
                 SchView.ExportToMht(FileName)
@@ -816,7 +816,7 @@ Public Class SCHNew
 
         ElseIf CmbExport.SelectedIndex = 8 Then
             SaveFileDialog1.DefaultExt = "TXT"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             FileName = SaveFileDialog1.FileName
             If Schflg Then
                 SchView.ExportToText(FileName)

@@ -435,7 +435,7 @@ Public Class SupPayNew
         SaveFileDialog1.FileName = "DAYBOOK"
         If CmbExport.SelectedIndex = 0 Then
             SaveFileDialog1.DefaultExt = "xlsx"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             Sfile = SaveFileDialog1.FileName
             ' The export source is SchView if Schflg is set, then LedView if LedFlg is set, and
             ' otherwise GridView1.
@@ -448,7 +448,7 @@ Public Class SupPayNew
             End If
         ElseIf CmbExport.SelectedIndex = 1 Then
             SaveFileDialog1.DefaultExt = "xls"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             Sfile = SaveFileDialog1.FileName
             If Schflg Then
                 SchView.ExportToXls(Sfile)
@@ -459,7 +459,7 @@ Public Class SupPayNew
             End If
         ElseIf CmbExport.SelectedIndex = 2 Then
             SaveFileDialog1.DefaultExt = "PDF"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             Sfile = SaveFileDialog1.FileName
             If Schflg Then
                 SchView.ExportToPdf(Sfile)
@@ -470,7 +470,7 @@ Public Class SupPayNew
             End If
         ElseIf CmbExport.SelectedIndex = 3 Then
             SaveFileDialog1.DefaultExt = "Docx"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             Sfile = SaveFileDialog1.FileName
             If Schflg Then
                 SchView.ExportToDocx(Sfile)
@@ -481,7 +481,7 @@ Public Class SupPayNew
             End If
         ElseIf CmbExport.SelectedIndex = 4 Then
             SaveFileDialog1.DefaultExt = "HTML"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             Sfile = SaveFileDialog1.FileName
             If Schflg Then
                 SchView.ExportToHtml(Sfile)
@@ -492,7 +492,7 @@ Public Class SupPayNew
             End If
         ElseIf CmbExport.SelectedIndex = 5 Then
             SaveFileDialog1.DefaultExt = "CSV"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             Sfile = SaveFileDialog1.FileName
             If Schflg Then
                 SchView.ExportToCsv(Sfile)
@@ -503,7 +503,7 @@ Public Class SupPayNew
             End If
         ElseIf CmbExport.SelectedIndex = 6 Then
             SaveFileDialog1.DefaultExt = "RTF"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             Sfile = SaveFileDialog1.FileName
             If Schflg Then
                 SchView.ExportToRtf(Sfile)
@@ -514,7 +514,7 @@ Public Class SupPayNew
             End If
         ElseIf CmbExport.SelectedIndex = 7 Then
             SaveFileDialog1.DefaultExt = "MHT"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             Sfile = SaveFileDialog1.FileName
             If Schflg Then
                 SchView.ExportToMht(Sfile)
@@ -525,7 +525,7 @@ Public Class SupPayNew
             End If
         ElseIf CmbExport.SelectedIndex = 8 Then
             SaveFileDialog1.DefaultExt = "TXT"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             Sfile = SaveFileDialog1.FileName
             If Schflg Then
                 SchView.ExportToText(Sfile)

@@ -444,7 +444,7 @@ Public Class UnAdjPay
         SaveFileDialog1.FileName = "DAYBOOK"
         If CmbExport.SelectedIndex = 0 Then
             SaveFileDialog1.DefaultExt = "xlsx"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             FName = SaveFileDialog1.FileName
             ' The flags choose the exported view: SchView, then LedView, otherwise GridView1.
             If Schflg = True Then
@@ -457,7 +457,7 @@ Public Class UnAdjPay
 
         ElseIf CmbExport.SelectedIndex = 1 Then
             SaveFileDialog1.DefaultExt = "xls"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             FName = SaveFileDialog1.FileName
             If Schflg = True Then
                 SchView.ExportToXls(FName)
@@ -468,7 +468,7 @@ Public Class UnAdjPay
             End If
         ElseIf CmbExport.SelectedIndex = 2 Then
             SaveFileDialog1.DefaultExt = "PDF"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             FName = SaveFileDialog1.FileName
             If Schflg = True Then
                 SchView.ExportToPdf(FName)
@@ -480,7 +480,7 @@ Public Class UnAdjPay
 
         ElseIf CmbExport.SelectedIndex = 3 Then
             SaveFileDialog1.DefaultExt = "Docx"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             FName = SaveFileDialog1.FileName
             If Schflg = True Then
                 SchView.ExportToDocx(FName)
@@ -492,7 +492,7 @@ Public Class UnAdjPay
 
         ElseIf CmbExport.SelectedIndex = 4 Then
             SaveFileDialog1.DefaultExt = "HTML"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             FName = SaveFileDialog1.FileName
             If Schflg = True Then
                 SchView.ExportToHtml(FName)
@@ -504,7 +504,7 @@ Public Class UnAdjPay
 
         ElseIf CmbExport.SelectedIndex = 5 Then
             SaveFileDialog1.DefaultExt = "CSV"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             FName = SaveFileDialog1.FileName
             If Schflg = True Then
                 SchView.ExportToCsv(FName)
@@ -516,7 +516,7 @@ Public Class UnAdjPay
 
         ElseIf CmbExport.SelectedIndex = 6 Then
             SaveFileDialog1.DefaultExt = "RTF"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             FName = SaveFileDialog1.FileName
             If Schflg = True Then
                 SchView.ExportToRtf(FName)
@@ -528,7 +528,7 @@ Public Class UnAdjPay
 
         ElseIf CmbExport.SelectedIndex = 7 Then
             SaveFileDialog1.DefaultExt = "MHT"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             FName = SaveFileDialog1.FileName
             If Schflg = True Then
                 SchView.ExportToMht(FName)
@@ -540,7 +540,7 @@ Public Class UnAdjPay
 
         ElseIf CmbExport.SelectedIndex = 8 Then
             SaveFileDialog1.DefaultExt = "TXT"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             FName = SaveFileDialog1.FileName
             If Schflg = True Then
                 SchView.ExportToText(FName)

@@ -407,7 +407,7 @@ Public Class UnAdjRct
         SaveFileDialog1.FileName = "DAYBOOK"
         If CmbExport.SelectedIndex = 0 Then
             SaveFileDialog1.DefaultExt = "xlsx"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             filename = SaveFileDialog1.FileName
             If Schflg = True Then
                 Me.SchView.ExportToXlsx(filename)
@@ -418,7 +418,7 @@ Public Class UnAdjRct
             End If
         ElseIf CmbExport.SelectedIndex = 1 Then
             SaveFileDialog1.DefaultExt = "xls"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             filename = SaveFileDialog1.FileName
             If Schflg = True Then
                 Me.SchView.ExportToXls(filename)
@@ -429,7 +429,7 @@ Public Class UnAdjRct
             End If
         ElseIf CmbExport.SelectedIndex = 2 Then
             SaveFileDialog1.DefaultExt = "PDF"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             filename = SaveFileDialog1.FileName
             If Schflg = True Then
                 Me.SchView.ExportToPdf(filename)
@@ -440,7 +440,7 @@ Public Class UnAdjRct
             End If
         ElseIf CmbExport.SelectedIndex = 3 Then
             SaveFileDialog1.DefaultExt = "Docx"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             filename = SaveFileDialog1.FileName
             If Schflg = True Then
                 Me.SchView.ExportToDocx(filename)
@@ -451,7 +451,7 @@ Public Class UnAdjRct
             End If
         ElseIf CmbExport.SelectedIndex = 4 Then
             SaveFileDialog1.DefaultExt = "HTML"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             filename = SaveFileDialog1.FileName
             If Schflg = True Then
                 Me.SchView.ExportToHtml(filename)
@@ -462,7 +462,7 @@ Public Class UnAdjRct
             End If
         ElseIf CmbExport.SelectedIndex = 5 Then
             SaveFileDialog1.DefaultExt = "CSV"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             filename = SaveFileDialog1.FileName
             If Schflg = True Then
                 Me.SchView.ExportToCsv(filename)
@@ -473,7 +473,7 @@ Public Class UnAdjRct
             End If
         ElseIf CmbExport.SelectedIndex = 6 Then
             SaveFileDialog1.DefaultExt = "RTF"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             filename = SaveFileDialog1.FileName
             If Schflg = True Then
                 Me.SchView.ExportToRtf(filename)
@@ -484,7 +484,7 @@ Public Class UnAdjRct
             End If
         ElseIf CmbExport.SelectedIndex = 7 Then
             SaveFileDialog1.DefaultExt = "MHT"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             filename = SaveFileDialog1.FileName
             If Schflg = True Then
                 Me.SchView.ExportToMht(filename)
@@ -495,7 +495,7 @@ Public Class UnAdjRct
             End If
         ElseIf CmbExport.SelectedIndex = 8 Then
             SaveFileDialog1.DefaultExt = "TXT"
-            SaveFileDialog1.ShowDialog()
+            If SaveFileDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
             filename = SaveFileDialog1.FileName
             If Schflg = True Then
                 Me.SchView.ExportToText(filename)
