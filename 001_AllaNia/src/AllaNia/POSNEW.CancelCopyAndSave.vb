@@ -443,12 +443,7 @@ Partial Public Class POSNEW
     Private Sub TxtSodqty_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtSodqty.Validating
         ' A focused keypad key means the cashier is still typing the quantity through the
         ' on-screen keypad, so the line is added only when focus goes elsewhere.
-        If ActiveControl Is CmdOk Or ActiveControl Is CmdPoint Or ActiveControl Is Cmd0 Or ActiveControl Is Cmd00 Or
-           ActiveControl Is cmd1 Or ActiveControl Is Cmd2 Or ActiveControl Is Cmd3 Or
-           ActiveControl Is cmd4 Or ActiveControl Is Cmd5 Or ActiveControl Is Cmd6 Or ActiveControl Is Cmd7 Or ActiveControl Is cmd8 Or
-           ActiveControl Is cmd9 Or ActiveControl Is CmdClear Then
-            Exit Sub
-        End If
+        If KeypadKeyFocused() Then Exit Sub
         ' The amount is rate times quantity. For example, rate 50 and quantity 3 give 150,
         ' formatted to m_IDecpos decimals.
         LblSodamt.Text = TransformN(Val(TxtSodrate.Text) * Val(TxtSodqty.Text), 10, m_IDecpos, True, "")

@@ -33,6 +33,16 @@ Partial Public Class POSNEW
     TxtPc.Focus()
 
   End Sub
+  ''' <summary>
+  ''' True while one of the on-screen keypad keys has focus, that is while the cashier is still
+  ''' typing through the keypad.
+  ''' </summary>
+  Private Function KeypadKeyFocused() As Boolean
+    Return ActiveControl Is CmdOk Or ActiveControl Is CmdPoint Or ActiveControl Is Cmd0 Or ActiveControl Is Cmd00 Or
+       ActiveControl Is cmd1 Or ActiveControl Is Cmd2 Or ActiveControl Is Cmd3 Or
+       ActiveControl Is cmd4 Or ActiveControl Is Cmd5 Or ActiveControl Is Cmd6 Or ActiveControl Is Cmd7 Or ActiveControl Is cmd8 Or
+       ActiveControl Is cmd9 Or ActiveControl Is CmdClear
+  End Function
   Private Sub TxtHdBillno_GotFocus(sender As Object, e As System.EventArgs) Handles TxtHdBillno.GotFocus
     ' Tbxt is the field the on-screen keys type into, and CmdA.Tag names that field.
     Tbxt = TxtHdBillno
@@ -43,12 +53,7 @@ Partial Public Class POSNEW
 
     ' Validating runs after focus has moved, so a focused keypad key means the cashier is still
     ' typing through the on-screen keypad. The bill lookup waits until focus goes elsewhere.
-    If ActiveControl Is CmdOk Or ActiveControl Is CmdPoint Or ActiveControl Is Cmd0 Or ActiveControl Is Cmd00 Or
-       ActiveControl Is cmd1 Or ActiveControl Is Cmd2 Or ActiveControl Is Cmd3 Or
-       ActiveControl Is cmd4 Or ActiveControl Is Cmd5 Or ActiveControl Is Cmd6 Or ActiveControl Is Cmd7 Or ActiveControl Is cmd8 Or
-       ActiveControl Is cmd9 Or ActiveControl Is CmdClear Then
-      Exit Sub
-    End If
+    If KeypadKeyFocused() Then Exit Sub
 
     ' Clicking close must not start the lookup or show "No pending" again.
     If Me.ActiveControl?.Name = "CmdCloseHd" Then Exit Sub
@@ -171,12 +176,7 @@ Partial Public Class POSNEW
 
     ' Keypad keys take focus while typing, so the customer lookup is skipped until focus leaves
     ' for some other control.
-    If ActiveControl Is CmdOk Or ActiveControl Is CmdPoint Or ActiveControl Is Cmd0 Or ActiveControl Is Cmd00 Or
-       ActiveControl Is cmd1 Or ActiveControl Is Cmd2 Or ActiveControl Is Cmd3 Or
-       ActiveControl Is cmd4 Or ActiveControl Is Cmd5 Or ActiveControl Is Cmd6 Or ActiveControl Is Cmd7 Or ActiveControl Is cmd8 Or
-       ActiveControl Is cmd9 Or ActiveControl Is CmdClear Then
-      Exit Sub
-    End If
+    If KeypadKeyFocused() Then Exit Sub
 
     ' Moving to close, print, cash paid or the grid must not force a lookup or cancel the focus
     ' change.
@@ -223,12 +223,7 @@ Partial Public Class POSNEW
   Private Sub TxtSodQtyHd_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles TxtSodQtyHd.Validating
     ' A focused keypad key means the cashier is still typing the quantity through the on-screen
     ' keypad, so the line is added only when focus goes elsewhere.
-    If ActiveControl Is CmdOk Or ActiveControl Is CmdPoint Or ActiveControl Is Cmd0 Or ActiveControl Is Cmd00 Or
-       ActiveControl Is cmd1 Or ActiveControl Is Cmd2 Or ActiveControl Is Cmd3 Or
-       ActiveControl Is cmd4 Or ActiveControl Is Cmd5 Or ActiveControl Is Cmd6 Or ActiveControl Is Cmd7 Or ActiveControl Is cmd8 Or
-       ActiveControl Is cmd9 Or ActiveControl Is CmdClear Then
-      Exit Sub
-    End If
+    If KeypadKeyFocused() Then Exit Sub
     LblSodAmtHd.Text = TransformN(Val(TxtSodRateHd.Text) * Val(TxtSodQtyHd.Text), 10, m_IDecpos)
     ' Leaving the quantity field commits the line to the grid.
     AddtoHDGrid()

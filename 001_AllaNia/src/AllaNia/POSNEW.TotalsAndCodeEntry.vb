@@ -243,10 +243,7 @@ Partial Public Class POSNEW
         If PnlSub2.Visible = True Then Exit Sub
 
         If ActiveControl Is BtnCashDisc Or ActiveControl Is BtnClose Or ActiveControl Is BtnCheckOffer Or ActiveControl Is TxtMobile Or ActiveControl Is BtnLeft Then Exit Sub
-        If ActiveControl Is CmdOk Or ActiveControl Is CmdPoint _
-    Or ActiveControl Is Cmd0 Or ActiveControl Is Cmd00 Or ActiveControl Is cmd1 Or ActiveControl Is Cmd2 Or ActiveControl Is Cmd3 Or ActiveControl Is cmd4 _
-    Or ActiveControl Is Cmd5 Or ActiveControl Is Cmd6 Or ActiveControl Is Cmd7 Or ActiveControl Is cmd8 Or ActiveControl Is cmd9 _
-    Or ActiveControl Is CmdClear Then Exit Sub
+        If KeypadKeyFocused() Then Exit Sub
 
         Dim cPmProperty, cPmManDt, nQty As String
         Dim dt As New DataTable
