@@ -16,7 +16,7 @@ Public Class JobAndOrderFaultTests
     End Sub
 
     <Fact>
-    Public Sub Tax_inclusive_rates_lose_their_tax_percent_in_job_billing_and_job_issue()
+    Public Sub Tax_inclusive_rates_are_taken_net_of_their_tax_percent_in_job_billing_and_job_issue()
         Ui.Run(Sub()
                    Dim m = T2.Admin()
                    Product("H7INC", 110, 10, 11)
