@@ -73,6 +73,8 @@ Partial Public Class Pquery
         ' caller must set Ledcode first.
         LedView.OptionsPrint.RtfPageHeader = m_sFirm & vbCrLf & "Sales Register Detailed of Bill No. " & Ledcode
 
+        LedView.GroupSummary.Clear()
+
         gsiAmt = New GridGroupSummaryItem()
         gsiAmt.FieldName = "Amount"
         gsiAmt.SummaryType = DevExpress.Data.SummaryItemType.Sum
@@ -180,6 +182,8 @@ Partial Public Class Pquery
 
         ' The header uses Ledcode, not code, so the caller must set Ledcode first.
         LedView.OptionsPrint.RtfPageHeader = m_sFirm & vbCrLf & "Transfer Register Detailed of Bill No. " & Ledcode
+
+        LedView.GroupSummary.Clear()
 
         gsiAmt = New GridGroupSummaryItem()
         gsiAmt.FieldName = "Amount"
