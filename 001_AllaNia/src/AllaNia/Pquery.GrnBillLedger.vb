@@ -64,7 +64,7 @@ Partial Public Class Pquery
                 a = adds1 - (rnull(dr("rd_AMT")) - rnull(dr("rd_disamt")))
                 ' c is the line's share of the bill's total charges (d − f) as a percentage, which
                 ' works out to the line net over f. In the example above, c = 20 / 100 × 100 = 20.
-                c = (a / (d - f)) * 100
+                c = If(d - f = 0, 0, (a / (d - f)) * 100)
                 i = i + 1
                 ' Values are added by position, so this list must keep the exact order of the
                 ' columns declared above. Qty is shown in packs: rd_qty divided by rd_bun, so 24
@@ -166,6 +166,7 @@ Partial Public Class Pquery
             LedView.Columns.Item(1).GroupIndex = 0
             LedView.ExpandAllGroups()
         Catch ex As Exception
+            MsgBox(ex.Message)
 
 
         End Try
