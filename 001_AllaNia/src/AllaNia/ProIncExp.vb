@@ -196,6 +196,7 @@ Public Class ProIncExp
             Get_ledger()
             BtnOk.Enabled = True
         Else
+            Ledflg = False
             Load_Details()
             BtnOk.Enabled = True
         End If
