@@ -85,7 +85,7 @@ Partial Class ProInfo
         Me.txtGc.ReadOnly = True
         Me.txtGc.Size = New System.Drawing.Size(82, 22)
         Me.txtGc.TabIndex = 3
-        Me.txtGc.UseSystemPasswordChar = True
+        Me.txtGc.UseSystemPasswordChar = False
         '
         'Label2
         '
