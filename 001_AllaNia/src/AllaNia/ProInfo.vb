@@ -69,6 +69,7 @@ Public Class ProInfo
         TxtNm.Text = ""
 
         TxtSrt.Text = ""
+        TxtMrp.Text = ""
         LblStc.Text = ""
         ' The grid is rebound to the emptied DtStock so that no old branch rows stay visible.
         DtStock.Clear()
