@@ -129,7 +129,7 @@ Partial Public Class ProctMaster
     ''' used once and reset to an empty string so it is not applied again.
     ''' </summary>
     Private Sub txtcodegotfocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtCode.GotFocus
-        Me.BtnSave.Enabled = True
+        Me.BtnSave.Enabled = (Userdata.Add Or Userdata.Edit)
         If Newcode = False Then
             Call clearall()
         End If
