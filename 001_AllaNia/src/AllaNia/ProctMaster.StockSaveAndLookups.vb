@@ -271,17 +271,19 @@ Partial Public Class ProctMaster
             If Len(Trim(TxtIgstsrac.Text)) = 0 Then MsgBox("iNVALID Igst Sales Return A/c Code") : TxtIgstsrac.Focus() : Exit Sub
         End If
         ' The button is disabled before saving so a second click cannot add the product twice.
-        ' Nothing in this method turns it back on.
+        ' It is turned back on only when SetData refuses the entries.
         BtnSave.Enabled = False
-        ' The record is added only if SetData succeeds. The form is cleared and a new code is
-        ' fetched either way.
+        ' The record is added only if SetData succeeds. Only then is the form cleared and a new
+        ' code fetched.
         If SetData() Then
             prodatafn.AddProMas(prodata)
+            clearall()
+            Newcode = False
+            TxtCode.Text = Trim(prodatafn.GETNEWCODE())
+            TxtCode.Focus()
+        Else
+            BtnSave.Enabled = True
         End If
-        clearall()
-        Newcode = False
-        TxtCode.Text = Trim(prodatafn.GETNEWCODE())
-        TxtCode.Focus()
     End Sub
     Private Sub txtcompany_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles TxtCompany.KeyDown
         If e.KeyCode = Keys.F3 Then m_SrchCommas(TxtCompany)
@@ -310,6 +312,7 @@ Partial Public Class ProctMaster
     Private Sub txtgeneric_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Txtgeneric.Validating
         ' An unknown group code opens the search and keeps focus here, the same as the company
         ' box.
+        If ActiveControl Is BtnExit Or ActiveControl Is BtnNewcode Then Exit Sub
         gendatafn.GetGenMas(Trim(Txtgeneric.Text), gendata)
         If Not gendata.cge_exist Then
             m_srchgenmas(Txtgeneric)
