@@ -85,6 +85,7 @@ Public Class ProductSubCat
         sw = New System.IO.StringWriter
         ' This relies on ScatterSub having bound a DataTable to the grid.
         dt1 = DgvPack.DataSource
+        If dt1 Is Nothing Then Return False
         ' DataTable.WriteXml needs a table name and throws without one.
         dt1.TableName = "Table"
 
@@ -141,6 +142,8 @@ Public Class ProductSubCat
                     Exit Sub
                 End If
             End If
+        Else
+            Exit Sub
         End If
         TxtCode.Text = ""
         ClearAll()
@@ -286,10 +289,10 @@ Public Class ProductSubCat
 
     Private Sub DgvPack_KeyDown(sender As Object, e As KeyEventArgs) Handles DgvPack.KeyDown
         If e.KeyCode = Keys.Delete Then
-
+            e.Handled = True
             If MsgBox("Delete Row", vbInformation + vbOKCancel + vbDefaultButton2) = vbOK Then
                 ' The row is removed from the bound table, so it is left out of the next save.
-                DgvPack.Rows.Remove(DgvPack.CurrentRow)
+                If DgvPack.CurrentRow IsNot Nothing AndAlso Not DgvPack.CurrentRow.IsNewRow Then DgvPack.Rows.Remove(DgvPack.CurrentRow)
             End If
 
         End If
