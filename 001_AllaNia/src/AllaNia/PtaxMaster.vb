@@ -84,6 +84,18 @@ Public Class PtaxMaster
         LblSrstcod.Text = ""
         Lblsrtaxigstac.Text = ""
         Lblsrttaxcgstac.Text = ""
+        TxtSaIgstac.Text = ""
+        TxtPUIgstac.Text = ""
+        TxtSrIgstac.Text = ""
+        TxtPrIgstac.Text = ""
+        TxtPutxIgstac.Text = ""
+        TxtSaTxIgstac.Text = ""
+        TxtSrTxIgstac.Text = ""
+        TxtPrTaxIgstac.Text = ""
+        TxtSaTxCgstac.Text = ""
+        TxtPuTxCgstac.Text = ""
+        TxtSrTxCgstac.Text = ""
+        TxtPrTxcgstac.Text = ""
 
     End Sub
     ''' <summary>
@@ -215,7 +227,8 @@ Public Class PtaxMaster
                     Exit Sub
                 End If
             End If
-
+        Else
+            Exit Sub
         End If
         ClearAll()
         Me.txtTaxPercentage.Focus()
