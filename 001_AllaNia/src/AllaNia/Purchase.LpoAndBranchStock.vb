@@ -122,7 +122,7 @@ Partial Public Class Purchase
         ' SQL text. Only orders with at least one line where ordered minus received is above zero
         ' are listed, with nulls counted as 0.
         m_QueryG = "SELECT max(RH_NO) OrderNo,MAX(CONVERT(char,rh_dt,103)) Date from reordhead with (nolock),REORDDET WITH (NOLOCK) " _
-                   & "where RH_ID=RO_RHID AND ISNULL(RO_QTY,0)-ISNULL(RO_RQTY,0)>0 AND rh_sucod='" & Replace(Trim(txtSupCode.Text), "'", "''") & "' and rh_brcod='" & Replace(Trim(txtBranch.Text), "'", "''") & "' GROUP BY RH_NO order by 2 desc,1 DESC"
+                   & "where RH_ID=RO_RHID AND ISNULL(RO_QTY,0)-ISNULL(RO_RQTY,0)>0 AND rh_sucod='" & Replace(Trim(txtSupCode.Text), "'", "''") & "' and rh_brcod='" & Replace(Trim(txtBranch.Text), "'", "''") & "' GROUP BY RH_NO order by MAX(rh_dt) desc,1 DESC"
         ds = QueryService.fvGetAQUERY(m_Constring, m_QueryG, "SERVICE_USER", "SERVICE_KEY_QUERY")
         M_dt = ds.Tables(0)
         DgvOrd.DataSource = M_dt
