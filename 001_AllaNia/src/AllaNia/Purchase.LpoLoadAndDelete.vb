@@ -42,7 +42,7 @@ Partial Public Class Purchase
             KtFlex1.Enabled = True
             KtFlex1.Focus()
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -108,6 +108,7 @@ Partial Public Class Purchase
             Exit Sub
         End If
 
+        SplashScreenManager.CloseDefaultWaitForm()
         SplashScreenManager.ShowDefaultWaitForm("Downloading...", "Please wait..")
         For Each dr1 As DataRow In m_DataLoadDt.Rows
             With ProDataFn
