@@ -21,8 +21,9 @@ Partial Public Class Purchase
 
     ''' <summary>
     ''' Shows the chosen product's pack sizes with buy rate and MRP in DgvPack so the user can pick
-    ''' one. A product with no alternate packs fills the row directly instead. With On Error Resume
-    ''' Next, a failing statement is skipped and the next one runs.
+    ''' one. A product with no alternate packs fills the row directly instead. A failed product master
+    ''' lookup leaves CPM_EXIST False, so no pack data from an earlier product is shown. With On
+    ''' Error Resume Next, a failing statement is skipped and the next one runs.
     ''' </summary>
     Private Sub Packdisplay()
         Dim dbo As DataTable
@@ -30,6 +31,7 @@ Partial Public Class Purchase
         'check for pack qty and mrp rate from product master
         dbo = New DataTable
         Dbo = New DataTable
+        ProData.CPM_EXIST = False
         ' Column 1 of the current row holds the product code used for the product master lookup.
         ProDataFn.GetProMas(Trim(RnullS(KtFlex1.TextMatrix(KtFlex1.Row, 1))), ProData)
         If ProData.CPM_EXIST Then
