@@ -67,9 +67,10 @@ Partial Public Class Purchase
                 KtFlex1.TextMatrix(KtFlex1.Rows - 1, 4) = rnull(R("TRD_QTY"))
                 KtFlex1.TextMatrix(KtFlex1.Rows - 1, 5) = RnullS(R("TRD_UNP"))
                 KtFlex1.TextMatrix(KtFlex1.Rows - 1, 6) = RnullS(R("TRD_BATCH"))
-                ' Expiry dates of 01-01-1900 or 30-12-1899 are treated as "no expiry", so column 7
-                ' stays blank for them and for null dates.
-                If Not IsDBNull(R("TRD_EXP")) And (Format(Rnulld(R("trd_exp")), "dd-MM-yyyy") <> "01-01-1900") And (Format(Rnulld(R("trd_exp")), "dd-MM-yyyy") <> "30-12-1899") Then
+                ' Expiry dates of 01-01-1900, 31-12-1899 (what a blank expiry is saved as) or
+                ' 30-12-1899 are treated as "no expiry", so column 7 stays blank for them and for
+                ' null dates.
+                If Not IsDBNull(R("TRD_EXP")) And (Format(Rnulld(R("trd_exp")), "dd-MM-yyyy") <> "01-01-1900") And (Format(Rnulld(R("trd_exp")), "dd-MM-yyyy") <> "31-12-1899") And (Format(Rnulld(R("trd_exp")), "dd-MM-yyyy") <> "30-12-1899") Then
                     KtFlex1.TextMatrix(KtFlex1.Rows - 1, 7) = Format(Rnulld(R("trd_exp")), "dd-MM-yyyy")
                 End If
                 KtFlex1.TextMatrix(KtFlex1.Rows - 1, 8) = Trim(TransformN(rnull(R("TRD_PTAX")), 10, 2, True))
@@ -194,7 +195,7 @@ Partial Public Class Purchase
                     If Len(Trim(RnullS(KtFlex1.TextMatrix(i, 7)))) = 0 Then
                         ' A blank expiry cell is saved as this fixed date rather than left empty,
                         ' because TRD_EXP is a DateTime column.
-                        M_Trdexp = "31-12-1899"
+                        M_Trdexp = New Date(1899, 12, 31)
                     Else
                         M_Trdexp = Rnulld(KtFlex1.TextMatrix(i, 7))
                     End If
