@@ -83,7 +83,9 @@ Partial Public Class Purchase
         ElseIf e.KeyCode = Windows.Forms.Keys.F1 Then
             ' F1 turns a discount amount into a percentage of LblTot, with a zero total treated as
             ' 1. E.g. 50 on 2000 gives 2.5.
-            Dim Discount As Double = InputBox("Enter Discount Amount", "")
+            Dim DiscountText As String = InputBox("Enter Discount Amount", "")
+            If Not IsNumeric(DiscountText) Then Exit Sub
+            Dim Discount As Double = CDbl(DiscountText)
             Txtdisper.Text = Discount / IIf(Val(LblTot.Text) = 0, 1, Val(LblTot.Text)) * 100
             Calc_Total()
             Exit Sub
@@ -276,7 +278,7 @@ Partial Public Class Purchase
             Total = 0
             Tqty = 0
 
-            For I = 0 To 4
+            For I = 0 To 5
                 Tsgstamt(I) = 0
                 Tcgstamt(I) = 0
                 Tigstamt(I) = 0
