@@ -246,7 +246,7 @@ Partial Public Class Purchase
             ' Only nonzero rates are written back, so a cleared rate leaves the flex selling-rate
             ' column (15) unchanged.
             If Not rnull(DgBarcode.Item(7, i).Value) = 0 Then
-                KtFlex1.TextMatrix(i + 1, 15) = Trim(TransformN(rnull(DgBarcode.Item(7, i).Value), 12, m_IDecpos, True))
+                KtFlex1.TextMatrix(CInt(rnull(DgBarcode.Item(0, i).Value)), 15) = Trim(TransformN(rnull(DgBarcode.Item(7, i).Value), 12, m_IDecpos, True))
             End If
         Next
         FraBarcode.Visible = False
