@@ -16,6 +16,7 @@ Partial Public Class Purchase
     ''' changes and it stays pending.
     ''' </summary>
     Private Sub DgvPendet_CellMouseDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles DgvPendet.CellMouseDoubleClick
+        If e.RowIndex < 0 Then Exit Sub
         ProDataFn.GetProMas(RnullS(DgvPendet.CurrentRow.Cells.Item("RO_PC").Value), ProData)
         If ProData.CPM_EXIST = True Then
             KtFlex1.TextMatrix(KtFlex1.Rows - 1, 0) = KtFlex1.Rows - 1
@@ -173,6 +174,7 @@ Partial Public Class Purchase
             rpt.CrptV.ReportSource = crReportDocument
             rpt.Show()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
