@@ -328,7 +328,7 @@ nxt:
     Private Sub RptView_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles RptView.KeyDown
         ' Enter shows the item grid over the register and fills it with the current return's
         ' lines.
-        If e.KeyCode = Keys.Enter Then
+        If e.KeyCode = Keys.Enter AndAlso RptView.CurrentRow IsNot Nothing Then
             DgvItem.Visible = True
             Load_ItemDetails()
         End If
@@ -351,6 +351,7 @@ nxt:
     ''' </summary>
     Private Sub txtBc_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles txtBc.Validating
         On Error Resume Next
+        Brdata.BrExists = False
         BrdataFn.GetBrmas(Trim(txtBc.Text), Brdata, DbService1)
         If Brdata.BrExists = False Then
             e.Cancel = True
