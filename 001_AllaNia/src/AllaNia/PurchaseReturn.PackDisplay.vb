@@ -13,7 +13,7 @@ Partial Public Class PurchaseReturn
             ' directly, stock and totals are refreshed, and the method returns before the pack
             ' grid is shown.
             If ProData.CPM_Q1 = 0 And ProData.CPM_Q2 = 0 Then
-                Me.KtFlex1.set_TextMatrix(CInt(CDbl(KtFlex1.Row)), 4, ProData.CPM_UN)
+                Me.KtFlex1.set_TextMatrix(CInt(CDbl(KtFlex1.Row)), 4, RnullS(ProData.CPM_UNP))
                 Me.KtFlex1.set_TextMatrix(CInt(CDbl(KtFlex1.Row)), 23, ProData.CPM_UN)
 
                 Showstock()
