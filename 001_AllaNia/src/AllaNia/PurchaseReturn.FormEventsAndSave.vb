@@ -177,7 +177,7 @@ Partial Public Class PurchaseReturn
             SendKeys.Send("{tab}")
         ElseIf e.KeyCode = Keys.F1 Then
             Dim inamount_1 As Double
-            inamount_1 = InputBox("Enter Discount Amount")
+            If Not Double.TryParse(InputBox("Enter Discount Amount"), inamount_1) Then Exit Sub
             ' Turns the typed discount amount into a percent of the current total, e.g. 50 on a
             ' total of 1000 gives 5. A zero total divides by 1 instead.
             Txtdisper.Text = ((inamount_1 / IIf(Val(LblTot.Text) = 0, 1, Val(LblTot.Text))) * 100)
