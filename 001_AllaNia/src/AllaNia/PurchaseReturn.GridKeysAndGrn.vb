@@ -238,6 +238,7 @@ Partial Public Class PurchaseReturn
             rptviewer.CrptV.ReportSource = rptd
             rptviewer.Show()
         Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub BtnGrn_Click(sender As Object, e As EventArgs) Handles BtnGrn.Click
