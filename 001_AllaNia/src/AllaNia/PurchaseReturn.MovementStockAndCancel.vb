@@ -227,6 +227,7 @@ Partial Public Class PurchaseReturn
                 End If
             End If
         Catch ex As Exception
+            e.Cancel = True
         End Try
 
     End Sub
@@ -269,6 +270,7 @@ Partial Public Class PurchaseReturn
                 e.Cancel = True
             End If
         Catch ex As Exception
+            e.Cancel = True
         End Try
 
     End Sub
@@ -280,10 +282,16 @@ Partial Public Class PurchaseReturn
     Private Sub BtnCancelOk_Click(sender As Object, e As EventArgs) Handles BtnCancelOk.Click
         Dim DbService As New DBService.DBService
         Dim ss As String
+        Dim ce As New System.ComponentModel.CancelEventArgs
+        TxtLno_Validating(TxtLno, ce)
+        If ce.Cancel Then
+            TxtLno.Focus()
+            Exit Sub
+        End If
         ' vbDefaultButton2 makes No the default, so pressing Enter does not cancel the note.
         If MsgBox("Do you want to Cancel this ", vbQuestion + vbYesNo + vbDefaultButton2) = vbYes Then
             DbService.Url = m_URL
-            ' Uses the id and date from the last successful TxtLno validation, not a fresh lookup.
+            ' Uses the id and date from the TxtLno lookup run at the start of this handler.
             ' The date goes as yyyy-MM-dd, and the database name is sent with ".dbo." appended as
             ' a schema prefix.
             ss = DbService.fsCancelPRET(m_InvConstring, Trim(TxtLno.Text), Trim(Txtcancbrcod.Text), m_LogedinUser, RctData.Acid, Format(RctData.Trhbilldt, "yyyy-MM-dd") _
