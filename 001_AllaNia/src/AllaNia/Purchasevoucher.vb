@@ -708,7 +708,7 @@ Public Class Purchasevoucher
 
             If Not Profitdata.PrExists Then
                 If Len(Trim(RnullS(KtFlex1.TextMatrix(KtFlex1.Row, 9)))) <> 0 Then
-                    LblError.Text = Trim(RnullS(KtFlex1.TextMatrix(KtFlex1.Row, 1)))
+                    LblError.Text = Trim(RnullS(KtFlex1.TextMatrix(KtFlex1.Row, 9)))
                     m_SrchPROFIT(LblError)
                     KtFlex1.CtlText = LblError.Text
                     KtFlex1.TextMatrix(KtFlex1.Row, 9) = LblError.Text
