@@ -24,7 +24,7 @@ Partial Public Class QUOTE
         ' Column 8 is cleared first so that a row with no special rate for this branch keeps no
         ' discount from an earlier pass. A nonzero column 21 rate is put back into column 6 before
         ' the special rate is looked up.
-        For CntRow As Int32 = 0 To KtFlex1.Rows - 1
+        For CntRow As Int32 = 1 To KtFlex1.Rows - 1
             KtFlex1.TextMatrix(CntRow, 8) = 0
             If Module1.rnull(KtFlex1.TextMatrix(CntRow, 21)) <> 0 Then KtFlex1.TextMatrix(CntRow, 6) = Module1.rnull(KtFlex1.TextMatrix(CntRow, 21))
             specrate.Clear()
