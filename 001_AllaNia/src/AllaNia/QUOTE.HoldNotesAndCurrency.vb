@@ -132,6 +132,7 @@ Partial Public Class QUOTE
                 TxtCrCode.Focus()
 
             Catch ex As Exception
+                MsgBox(ex.Message)
             End Try
         End If
     End Sub
