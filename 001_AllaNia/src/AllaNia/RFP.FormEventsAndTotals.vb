@@ -48,7 +48,7 @@ Partial Public Class RFP
             Btnsave_Click(Me, e)
         ElseIf e.KeyCode = Keys.F6 Then
             BtnUpdate_Click(Me, e)
-        ElseIf e.KeyCode = (Keys.Alt Or Keys.C) Then
+        ElseIf e.KeyData = (Keys.Alt Or Keys.C) Then
             Btnsave_Click(Me, e)
         End If
     End Sub
@@ -276,7 +276,7 @@ Partial Public Class RFP
                 If Len(Trim(RnullS(KtFlex1.TextMatrix(r, 1)))) Then
                     gr = rnull(KtFlex1.TextMatrix(r, 6))
                     If m_Incl = 1 Then
-                        gr = Math.Round((gr / (100.0 + rnull(KtFlex1.TextMatrix(r, 6)) + rnull(KtFlex1.TextMatrix(r, 19)))) * 100, m_IDecpos)
+                        gr = Math.Round((gr / (100.0 + rnull(KtFlex1.TextMatrix(r, 9)) + rnull(KtFlex1.TextMatrix(r, 19)))) * 100, m_IDecpos)
                     End If
                     gr = rnull(KtFlex1.TextMatrix(r, 3)) * gr
                     ' The discount is a percentage of the line gross, and tax is charged on the
