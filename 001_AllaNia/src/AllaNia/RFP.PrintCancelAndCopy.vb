@@ -43,18 +43,20 @@ Partial Public Class RFP
 
         Dim ds As New DataSet
         TxtPc.Enabled = True
-        ' Print is disabled before saving and is not re-enabled in this method.
+        ' Print is disabled before saving and is enabled again here only when the save is refused.
         BtnPrint.Enabled = False
         If Setdata() Then
 
             BilldataFn.UpdateRFP(Billdata, ds)
 
-            ' Each returned row is one result. An id of 0 carries an error message and stops the
-            ' loop. Any other id prints the bill number in "no" for the branch in txtBranch.
+            ' Each returned row is one result. An id of 0 carries an error message and leaves the
+            ' method with the entered items kept. Any other id prints the bill number in "no" for
+            ' the branch in txtBranch.
             For Each dtrow As DataRow In ds.Tables(0).Rows
                 If rnull(dtrow("id")) = 0 Then
                     MsgBox(RnullS(dtrow("errmsg")))
-                    Exit For
+                    BtnPrint.Enabled = True
+                    Exit Sub
 
 
                 Else
@@ -65,8 +67,7 @@ Partial Public Class RFP
             Next
 
 
-            ' This runs after the loop even when a row reported an error, so the entered items are
-            ' cleared either way.
+            ' This runs after the loop only when no row reported an error.
             ClearAll()
             ClearFlex()
             ClearItems()
@@ -99,9 +100,8 @@ Partial Public Class RFP
 
     End Sub
     Private Sub View_Bill(ByVal Billno As String, ByVal Brcod As String, ByVal Typ As Integer, ByVal Opt As String, ByVal Hd As String)
-        ' Any failure here, such as a missing report file or subreport, is skipped silently and
-        ' the remaining steps still run.
-        On Error Resume Next
+        ' Any failure here, such as a missing report file or subreport, is shown in a message and
+        ' the remaining steps are skipped.
 
         Dim frmView As New Rpt_Viewer()
         Dim dt As DataTable, dttax As DataTable, dtpay As DataTable
@@ -110,7 +110,7 @@ Partial Public Class RFP
         dtpay = New DataTable
         dttax = New DataTable
 
-
+        Try
         dt = BilldataFn.RPT_RFP(Trim(Billno), Brcod)
 
         ' The file name comes from CmbCopyFormat, which Get_Rpt fills with the RFP*.RPT files in
@@ -128,12 +128,17 @@ Partial Public Class RFP
             For I = 1 To IIf(Sysc.TopMargin = 0, 1, Sysc.TopMargin)
                 Cryrpt.PrintToPrinter(1, False, 1, 999)
             Next
+            Cryrpt.Close()
+            Cryrpt.Dispose()
         Else
             frmView.CrptV.ReportSource = Cryrpt
             frmView.Show()
         End If
 
-
+        Catch ex As Exception
+            MsgBox(ex.Message)
+            Cryrpt.Dispose()
+        End Try
     End Sub
 
     ''' <summary>
@@ -184,7 +189,7 @@ Partial Public Class RFP
             ds = Obj.fvRptRFP(m_Constring, Trim(TxtLno.Text), Trim(Txtcancbrcod.Text), "<SERVICE_USER>", "<SERVICE_PASSWORD>")
 
             ' An unknown bill number keeps focus in TxtLno. If the service call throws, the
-            ' exception is swallowed and focus can move on.
+            ' bill number is refused as an unknown one is and focus stays in TxtLno.
             If ds.Tables(0).Rows.Count > 0 Then
                 LblCancelBdate.Text = Rnulld(ds.Tables(0).Rows(0)("rh_dt"))
                 Billdata.Salid = rnull(ds.Tables(0).Rows(0)("rh_id"))
@@ -194,6 +199,7 @@ Partial Public Class RFP
             End If
 
         Catch ex As Exception
+            e.Cancel = True
         End Try
 
     End Sub
@@ -439,7 +445,7 @@ Partial Public Class RFP
                 m_Stockcheck = BRdata.StockCheck
             End If
         Catch
-
+            e.Cancel = True
         End Try
     End Sub
 
