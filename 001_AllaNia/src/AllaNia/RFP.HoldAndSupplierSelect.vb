@@ -79,10 +79,13 @@ Partial Public Class RFP
                         KtFlex1.Rows += 1
                     End If
                 Next
-                ' Totals are recalculated only when every node was read; an element missing
-                ' part-way ends the reload with the rows added so far and no new total.
+                ' Totals are recalculated here when every node was read; an element missing
+                ' part-way ends the reload with the rows added so far, which the handler below
+                ' totals before reporting the error.
                 Calc_Total()
             Catch ex As Exception
+                Calc_Total()
+                MsgBox(ex.Message, MsgBoxStyle.Exclamation)
             End Try
         End If
     End Sub
