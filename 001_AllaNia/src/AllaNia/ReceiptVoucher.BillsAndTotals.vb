@@ -82,7 +82,7 @@ Partial Public Class ReceiptVoucher
                             ' lines of this voucher. For example, 1000 outstanding with 400
                             ' adjusted on another line adds a row of 600.
                             For Each Drervery As DataRow In dset1.Tables(0).Rows
-                                If Trim(RnullS(Dr("billno"))) = Trim(RnullS(Drervery("HC_BNO"))) And Format(Dr("bdate"), "dd/MM/yyyy") = Format(Drervery("hc_bdt"), "dd/MM/yyyy") Then
+                                If Trim(RnullS(Dr("billno"))) = Trim(RnullS(Drervery("HC_BNO"))) And Format(Dr("bdate"), "dd/MM/yyyy") = Format(Drervery("hc_bdt"), "dd/MM/yyyy") And Trim(RnullS(Drervery("hc_cod"))) = Trim(Code) Then
                                     Adjamt = Adjamt - rnull(Drervery("hc_amt"))
                                     GoTo NXTEERC
                                 End If
@@ -160,11 +160,13 @@ Nxtrec:
                 Calc_Coltotal()
 
                 ' Index 10 is the Sel column, placed after the ten data columns. With no bills,
-                ' Rows(0) throws, and the empty Catch leaves the panel shown without moving focus.
-                ColGrid.CurrentCell = ColGrid.Rows(0).Cells(10)
-                ColGrid.Focus()
+                ' the panel stays shown without moving focus.
+                If ColGrid.Rows.Count > 0 Then
+                    ColGrid.CurrentCell = ColGrid.Rows(0).Cells(10)
+                    ColGrid.Focus()
+                End If
             Catch
-
+                MessageBox.Show(Err.Description)
             End Try
         Catch ex As Exception
 
