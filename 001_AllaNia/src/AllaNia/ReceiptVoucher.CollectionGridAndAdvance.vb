@@ -20,7 +20,17 @@ Partial Public Class ReceiptVoucher
             End If
 
             If Val(Txtvou.Text) = 0 Then Txtvou.Text = "1"
+            SpDt = Nothing
             Call RctDataFn.GetRctVou(Val(Txtvou.Text), RctData, SpDt, DbService1)
+            ' A lookup that failed (GetRctVou has shown why) leaves SpDt unset. The number is
+            ' emptied and the box keeps the focus, so the voucher loaded before is not shown or
+            ' edited under it, and the box, validated again, does not look it up again.
+            If SpDt Is Nothing Then
+                SpDt = New DataTable
+                Txtvou.Text = ""
+                e.Cancel = True
+                GoTo Exit_Sub
+            End If
             If Not RctData.VouExists Then
                 Editing = False
             Else
@@ -382,6 +392,7 @@ Exit_Sub:
     End Sub
 
     Private Sub DgvAdv_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles DgvAdv.MouseClick
+        If DgvAdv.CurrentRow Is Nothing Then Exit Sub
         If DgvAdv.Rows.Item(DgvAdv.CurrentRow.Index).Cells.Item("Sel").Value = True Then
             DgvAdv.Rows.Item(DgvAdv.CurrentRow.Index).Cells.Item("Sel").Value = False
         Else
