@@ -241,6 +241,8 @@ Partial Public Class ReceiptVoucher
             CmdSave.Enabled = False : Call SaveData() : ClearAll() : Txtvou.Focus()
 
         Catch
+            MsgBox(Err.Description)
+            CmdSave.Enabled = m_RvRight
         End Try
     End Sub
 
@@ -350,7 +352,8 @@ Partial Public Class ReceiptVoucher
 
             RctDataFn.AddRctVou(RctData, RctData.Det, DbService1)
         Catch
-            MsgBox(Err.Description)
+            ' The caller shows the error once and keeps the unsaved entries on screen.
+            Throw
         End Try
     End Sub
 
@@ -377,6 +380,8 @@ Partial Public Class ReceiptVoucher
             Next
             ColGrid.Tag = ""
         Catch
+            MessageBox.Show(Err.Description)
+            ColGrid.Tag = ""
         End Try
     End Sub
 
