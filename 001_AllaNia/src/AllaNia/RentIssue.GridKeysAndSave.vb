@@ -55,11 +55,11 @@ Partial Public Class RentIssue
             End If
         ElseIf e.keyCode = Keys.F8 Then
             If Len(Trim(KtFlex1.TextMatrix(KtFlex1.Row, 1))) Then
-                ' On column 4, the text being edited is written to the cell before the quantity is
+                ' On column 3, the text being edited is written to the cell before the quantity is
                 ' read.
-                If KtFlex1.Col = 4 Then KtFlex1.TextMatrix(KtFlex1.Row, 4) = Val(KtFlex1.CtlText)
+                If KtFlex1.Col = 3 Then KtFlex1.TextMatrix(KtFlex1.Row, 3) = Val(KtFlex1.CtlText)
                 TxtPc.Text = RnullS(KtFlex1.TextMatrix(KtFlex1.Row, 1))
-                Qty = rnull(KtFlex1.TextMatrix(KtFlex1.Row, 4))
+                Qty = rnull(KtFlex1.TextMatrix(KtFlex1.Row, 3))
                 ' The first argument is 1 for a zero or positive quantity and 0 for a negative
                 ' one.
                 Showstock(IIf(Qty >= 0, 1, 0), 0)
