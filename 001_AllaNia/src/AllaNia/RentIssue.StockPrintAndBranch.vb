@@ -37,6 +37,7 @@ Partial Public Class RentIssue
         Dim rate As Double
         rate = 0
         For Each Rdr As DataRow In Sdt.Rows
+            Tstock = Tstock + rnull(Rdr("ST_QTY"))
             ' An expiry of 1900-01-01 or 1899-12-31 means the batch has no expiry and is always
             ' listed. Any other batch that expires on or before m_Date is left out of the grid and
             ' the total. The yyyy-MM-dd strings compare in date order.
