@@ -15,6 +15,8 @@ Namespace allaNia
 Partial Public Class RentIssue
     Inherits System.Windows.Forms.Form
 
+    Private m_DocUploadFailed As Boolean
+
     Private Sub Scatter()
         Try
             If Editing Then
@@ -103,6 +105,7 @@ Partial Public Class RentIssue
                 Scatter()
             Else
                 Editing = False
+                txtorderno.Tag = ""
             End If
         Else
             e.Cancel = True
@@ -231,15 +234,18 @@ Partial Public Class RentIssue
                 result = DbService1.UploadFile(image, Destfile, "SERVICE_USER", "SERVICE_PASSWORD")
                 fstream.Close()
                 fstream.Dispose()
-                ' Only the exact reply "OK" counts as success. Any other reply is shown, and the
-                ' caller goes on regardless.
+                ' Only the exact reply "OK" counts as success. Any other reply is shown and marks
+                ' the upload as failed.
                 If result <> "OK" Then
+                    m_DocUploadFailed = True
                     MessageBox.Show("File Upload Status: " & result, "File Upload")
                 End If
             Else
+                m_DocUploadFailed = True
                 MessageBox.Show("The file selected exceeds the size limit for uploads.", "File Size")
             End If
         Catch ex As Exception
+            m_DocUploadFailed = True
             MessageBox.Show(Err.Description, "Upload Error")
         End Try
 
@@ -247,6 +253,7 @@ Partial Public Class RentIssue
     Private Sub CmdDSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdDSave.Click
         Dim xmlDoc As New StringWriter
         Dim newdt As New DataTable
+        m_DocUploadFailed = False
         For i As Integer = 0 To Dgv.Rows.Count - 1
             ' Only rows with a local file picked in column 4 are uploaded. The target is the
             ' document folder plus the column 5 name.
@@ -255,6 +262,9 @@ Partial Public Class RentIssue
                 UploadFile(Trim(RnullS(Dgv(4, i).Value)), docufolder)
             End If
         Next
+        If m_DocUploadFailed Then
+            Exit Sub
+        End If
         DocDt = Dgv.DataSource
         ' The whole grid table is saved, including the browse columns. The order id comes from
         ' txtorderno.Tag, which Scatter sets, and Val gives 0 when it is empty.
@@ -377,7 +387,7 @@ Partial Public Class RentIssue
         If e.KeyCode = Keys.Delete Then
             ' DefaultButton2 makes Cancel the default, so pressing Enter does not delete the row.
             If MsgBox("Delete Row", MsgBoxStyle.Information + MsgBoxStyle.OkCancel + MsgBoxStyle.DefaultButton2) = MsgBoxResult.Ok Then
-                Dgv.Rows.Remove(Dgv.CurrentRow)
+                If Not Dgv.CurrentRow.IsNewRow Then Dgv.Rows.Remove(Dgv.CurrentRow)
             End If
         End If
         Try
