@@ -113,8 +113,8 @@ Partial Public Class RentReturn
         End Try
     End Sub
     Private Sub Dgv_CellValidating(sender As Object, e As DataGridViewCellValidatingEventArgs) Handles Dgv.CellValidating
-        ' Columns 3 and 4 must be blank or parse as a date; cancelling keeps the user in the cell.
-        If e.ColumnIndex = 4 Or e.ColumnIndex = 3 Then
+        ' Column 3 must be blank or parse as a date; cancelling keeps the user in the cell.
+        If e.ColumnIndex = 3 Then
             If Len(Trim(e.FormattedValue)) Then
                 If Not IsDate(e.FormattedValue) Then
                     e.Cancel = True
@@ -136,7 +136,7 @@ Partial Public Class RentReturn
     End Sub
 
     Private Sub SkipSlno(sender As Object, e As EventArgs)
-        Dgv.CurrentCell = Dgv.Rows(Dgv.CurrentRow.Index + 1).Cells(3)
+        Dgv.CurrentCell = Dgv.Rows(Dgv.CurrentRow.Index).Cells(3)
     End Sub
 
     Private Sub Dgv_KeyDown(sender As Object, e As KeyEventArgs) Handles Dgv.KeyDown
@@ -146,7 +146,7 @@ Partial Public Class RentReturn
         End If
         If e.KeyCode = Keys.Delete Then
             If MsgBox("Delete Row", MsgBoxStyle.Information + vbOKCancel + MsgBoxStyle.DefaultButton2) = vbOK Then
-                Dgv.Rows.Remove(Dgv.CurrentRow)
+                If Not Dgv.CurrentRow.IsNewRow Then Dgv.Rows.Remove(Dgv.CurrentRow)
             End If
         End If
 
