@@ -112,6 +112,8 @@ Public Class RepwiseCusSales
         TAMT = 0
         Tpamt = 0
         Gpamt = 0
+        Pcod = ""
+        Prep = ""
         M_Dt.Clear()
         ' A fresh table is built on every run, so the grid rebinds to these five columns.
         M_Dt = New DataTable()
@@ -139,7 +141,7 @@ Public Class RepwiseCusSales
             End If
             ' TAMT is zero only at the start or right after a total, so a party heading appears
             ' only when a new customer group opens.
-            If Trim(Module1.RnullS(R("ac_cod"))) <> Pcod And TAMT = 0 Then
+            If (Trim(Module1.RnullS(R("ac_cod"))) <> Pcod Or Trim(Module1.RnullS(R("rm_cod"))) <> Prep) And TAMT = 0 Then
                 With M_Dt.Rows
                     .Add("Party:" & Module1.RnullS(R("ac_nm")) & "", "", "", "", "#")
                 End With
