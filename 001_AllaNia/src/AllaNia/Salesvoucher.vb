@@ -163,14 +163,15 @@ Public Class Salesvoucher
             ' Saving is refused unless the debit and credit totals are equal. Calc_Total has just
             ' refreshed both totals from the grid.
             If Val(LblCrTotal.Text) <> Val(LblDrtotal.Text) Then MessageBox.Show("Debit/Credit Not tallied ! Cannot Save") : KtFlex1.Focus() : Exit Sub
-            ' Save stays disabled until ClearAll sets it back to m_SvRight.
+            ' Save stays disabled until ClearAll or a failed save sets it back to m_SvRight.
             CmdSave.Enabled = False
             Call SaveData()
-            ' SaveData handles its own exceptions, so ClearAll runs here whether or not the save
-            ' went through.
+            ' SaveData shows its own error and then rethrows it, so ClearAll runs here only when
+            ' the save went through.
             Call ClearAll()
             Txtvou.Focus()
         Catch
+            CmdSave.Enabled = m_SvRight
         End Try
     End Sub
     Private Sub SaveData()
@@ -234,6 +235,7 @@ Public Class Salesvoucher
             RctDataFn.AddSv(RctData, RctData.Det, DbService1)
         Catch
             MsgBox(Err.Description)
+            Throw
         End Try
     End Sub
     Sub scatter()
