@@ -127,7 +127,7 @@ Public Class SampleItemList
             ' spaces, a space, then the code.
             CmbFirm.Items.Add(Mid(RnullS(row("FM_NM")) & Space(50), 1, 50) & " " & RnullS(row("FM_COD")))
         Next
-        CmbFirm.SelectedIndex = 0
+        If CmbFirm.Items.Count > 0 Then CmbFirm.SelectedIndex = 0
     End Sub
 
     ''' <summary>
@@ -324,8 +324,10 @@ Public Class SampleItemList
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         If CmbView.SelectedIndex = 0 Then
             GridView1.ShowRibbonPrintPreview()
-        Else
+        ElseIf CmbView.SelectedIndex = 1 Then
             CardView1.ShowRibbonPrintPreview()
+        Else
+            LayoutView1.ShowRibbonPrintPreview()
         End If
     End Sub
 
