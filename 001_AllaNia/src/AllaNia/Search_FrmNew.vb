@@ -167,10 +167,10 @@ Public Class Search_FrmNew
 
 
             If m_ColSelected <> 0 Then
-                rowToSelect.Cells(m_ColSelected).Selected = True
+                DgvSearch.FocusedColumn = DgvSearch.Columns(m_ColSelected)
             End If
-        Catch
-
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub PopulateDataGeneric(Optional ByVal Grp As String = "N")
@@ -295,7 +295,7 @@ Public Class Search_FrmNew
                     TxtSearch.Text = Mid(TxtSearch.Text, 1, Len(TxtSearch.Text) - 1)
                 Else
                     TxtSearch.Text = ""
-                    PopulateData()
+                    PopulateData(m_Grp)
                 End If
             ElseIf e.KeyChar = Chr(27) Then
                 RtnControl.text = ""
