@@ -302,6 +302,7 @@ Public Class StkAdj
         Try
             Dim Vrow As DataGridViewRow
             Dim wstock, qty As Double
+            Dim BatchQty As New System.Collections.Generic.Dictionary(Of String, Double)
             qty = 0
             For Each Vrow In DgvVehicle.Rows
                 If Len(Trim(RnullS(Vrow.Cells("ad_spcod").Value))) <> 0 Then
@@ -326,6 +327,9 @@ Public Class StkAdj
                     ' 5 loose is 17 units, which is refused if the batch holds 15.
                     qty = rnull(Vrow.Cells("ad_mqty").Value) * rnull(SpMasData.CPM_UN)
                     qty = qty + rnull(Vrow.Cells("ad_mlqty").Value)
+                    Dim BatchKey As String = SpMasData.CPM_COD & "|" & rnull(Vrow.Cells("ad_stid").Value)
+                    If BatchQty.ContainsKey(BatchKey) Then qty = qty + BatchQty(BatchKey)
+                    BatchQty(BatchKey) = qty
                     ' Stock is read for the batch chosen on the row (ad_stid), not for the product
                     ' as a whole.
                     wstock = SpBilldataFn.Get_stockid(SpMasData.CPM_COD, Trim(txtBranch.Text), rnull(Vrow.Cells("ad_stid").Value))
@@ -337,7 +341,8 @@ Public Class StkAdj
                 End If
             Next
         Catch ex As Exception
-
+            Check_stock = False
+            MsgBox(ex.Message)
         End Try
 
     End Function
@@ -690,11 +695,13 @@ Public Class StkAdj
     End Sub
 
     Private Sub Liststock_DrawColumnHeader(ByVal sender As Object, ByVal e As System.Windows.Forms.DrawListViewColumnHeaderEventArgs) Handles Liststock.DrawColumnHeader
-        Dim sf As New StringFormat
+        Using sf As New StringFormat
         e.DrawBackground()
         e.Graphics.FillRectangle(Brushes.SteelBlue, e.Bounds)
-        Dim fnt As New Font("Arial", 8, FontStyle.Bold)
+        Using fnt As New Font("Arial", 8, FontStyle.Bold)
         e.Graphics.DrawString(e.Header.Text, fnt, Brushes.White, e.Bounds, sf)
+        End Using
+        End Using
 
     End Sub
 
