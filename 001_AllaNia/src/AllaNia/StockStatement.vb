@@ -176,7 +176,7 @@ Public Class StockStatement
             TmpLooseOp = 0 : TmpLooseRct = 0 : TmpLooseIss = 0 : TmpLooseClqty = 0
             TmpopStk = 0 : TmpRctStk = 0 : TmpIssStk = 0 : TmpclStk = 0
             TmpLooseOthRct = 0 : TmpLooseOthIss = 0 : TmpOthrct = 0 : TmpOthIss = 0
-            If Rnull(row.Item("PM_UN")) <> 1 Then
+            If Rnull(row.Item("PM_UN")) <> 1 AndAlso Rnull(row.Item("PM_UN")) <> 0 Then
                 ' When a packing holds more than one unit, each quantity is split into whole packs
                 ' and loose units and shown as "packs.loose", so 25 units at a packing of 12 show
                 ' as "2.1", not as a decimal. The divisor falls back to 1 when the packing is
@@ -203,7 +203,7 @@ Public Class StockStatement
                 TmpLooseClqty = Rnull(row.Item("clqty")) - (TmpclStk * Rnull(row.Item("pm_un")))
 
             Else
-                ' A packing of exactly 1 needs no split, so the full quantity is shown and the
+                ' A packing of 1 or 0 needs no split, so the full quantity is shown and the
                 ' loose part stays zero.
                 TmpopStk = Rnull(row.Item("opqty"))
                 TmpLooseOp = 0
@@ -274,9 +274,9 @@ Public Class StockStatement
         ' DtDet is empty, giving a single all-zero total row.
         DtTmp.Rows.Add("Total", "", Transformn(Opstk, 12, m_IDecpos, True, ""), Transformn(Rctstk, 12, m_IDecpos, True, ""), "", _
        Transformn(Othrct, 12, m_IDecpos, True, ""), Transformn(Issstk, 12, m_IDecpos, True, ""), Transformn(Othiss, 12, m_IDecpos, True, ""), "", Transformn(Clstk, 12, m_IDecpos, True, ""), "*")
-        ' The grand closing value differs from the last group's closing value only when earlier
-        ' groups added closing value. A single group therefore gets no separate grand total row.
-        If clqty <> Clstk Then
+        ' The grand sums differ from the last group's sums only when earlier groups added
+        ' values. A single group therefore gets no separate grand total row.
+        If clqty <> Clstk Or Opqty <> Opstk Or Rctqty <> Rctstk Or Othrctqty <> Othrct Or issqty <> Issstk Or othissqty <> Othiss Then
             DtTmp.Rows.Add("Grand Total", "", Transformn(Opqty, 12, m_IDecpos, True, ""), Transformn(Rctqty, 12, m_IDecpos, True, ""), "", _
            Transformn(Othrctqty, 12, m_IDecpos, True, ""), Transformn(issqty, 12, m_IDecpos, True, ""), Transformn(othissqty, 12, m_IDecpos, True, ""), "", Transformn(clqty, 12, m_IDecpos, True, ""), "*")
         End If
@@ -422,6 +422,7 @@ Public Class StockStatement
 
     Private Sub DgOrd_MouseClick(sender As Object, e As MouseEventArgs) Handles DgOrd.MouseClick
         ' The click toggles Sel on the current row, whichever column was clicked.
+        If DgOrd.CurrentRow Is Nothing Then Exit Sub
         If DgOrd.Rows(DgOrd.CurrentRow.Index).Cells("Sel").Value = True Then
             DgOrd.Rows(DgOrd.CurrentRow.Index).Cells("Sel").Value = False
         Else
