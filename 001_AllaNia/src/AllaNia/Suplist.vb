@@ -150,8 +150,13 @@ Public Class Suplist
 
         ' Disabled during the blocking service call so a second click cannot start another load.
         BtnOk.Enabled = False
-        Load_Details()
-        BtnOk.Enabled = True
+        Try
+            Load_Details()
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        Finally
+            BtnOk.Enabled = True
+        End Try
 
     End Sub
     Private Sub BtnClose_Click(sender As Object, e As EventArgs) Handles BtnClose.Click
