@@ -77,6 +77,24 @@ Partial Public Class TFRBilling
             .Item("PAY_CARDNO").Visible = False
 
         End With
+        ' The rate and amount columns hold text, so their decimals are applied when each cell is
+        ' drawn.
+        RemoveHandler DgvPay.CellFormatting, AddressOf DgvPay_FormatPayText
+        AddHandler DgvPay.CellFormatting, AddressOf DgvPay_FormatPayText
+    End Sub
+
+    Private Sub DgvPay_FormatPayText(sender As Object, e As DataGridViewCellFormattingEventArgs)
+        If e.ColumnIndex < 0 OrElse e.RowIndex < 0 Then Exit Sub
+        Dim colName As String = DgvPay.Columns(e.ColumnIndex).Name
+        If colName <> "PAY_RATE" AndAlso colName <> "PAY_AMT" Then Exit Sub
+        Dim txt As String = TryCast(e.Value, String)
+        Dim num As Decimal
+        If txt IsNot Nothing AndAlso Decimal.TryParse(txt, num) Then
+            ' Fixed decimals with no thousands separator: the shown text is what an edit starts from
+            ' and stores back, and rnull (Val) stops reading at a comma.
+            e.Value = num.ToString("F" & LTrim(Str(m_IDecpos)))
+            e.FormattingApplied = True
+        End If
     End Sub
 End Class
 End Namespace
