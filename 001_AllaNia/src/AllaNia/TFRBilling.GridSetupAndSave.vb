@@ -313,7 +313,7 @@ Partial Public Class TFRBilling
     Private Sub GetDetails(ByVal Slno As Integer)
         ' The tag marks the product code as loaded from an existing grid row.
         TxtPc.Text = Trim(RnullS(DgvItem.Item(1, Slno).Value))
-        PmUn = rnull(DgvItem.Item(12, Slno).Value)
+        PmUn = rnull(DgvItem.Item(10, Slno).Value)
         PackId = rnull(DgvItem.Item(13, Slno).Value)
         TxtPc.Tag = "Y"
         ProDataFn.GetProMas(TxtPc.Text, ProData)
@@ -389,7 +389,7 @@ Partial Public Class TFRBilling
                     If ProData.CPM_EXIST = True Then
                         lblpc.Text = ProData.CPM_NM
                         ' Stid is read by column position, the same as in GetDetails.
-                        Stid = rnull(DgvItem.Item(10, e.RowIndex).Value)
+                        Stid = rnull(DgvItem.Item(11, e.RowIndex).Value)
                         Qty = rnull(e.FormattedValue)
                         ' The stock check runs only when it is turned on and the product's CPm_Inv
                         ' is 0. TUstock is the figure Showstock leaves after loading stock.
@@ -483,7 +483,7 @@ Partial Public Class TFRBilling
             Exit Sub
         ElseIf e.KeyCode = Keys.F7 Then
             If AltTop.Visible = True And TxtPc.Enabled = True Then TxtPc.Focus()
-        ElseIf e.KeyCode = (Keys.Alt Or Keys.C) Then
+        ElseIf e.KeyData = (Keys.Alt Or Keys.C) Then
             Btnsave_Click(Me, e)
         End If
     End Sub
