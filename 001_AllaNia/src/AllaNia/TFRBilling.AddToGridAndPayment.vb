@@ -214,6 +214,7 @@ Partial Public Class TFRBilling
                 Multirate = True
             End If
             Nrate = rnull(drStock.Item("ST_SRT"))
+            Tstock = Tstock + rnull(drStock.Item("ST_QTY"))
             TUstock = TUstock + rnull(drStock.Item("ST_QTY"))
             dtStock.Rows.Add(RnullS(drStock.Item("ST_BN")), RnullS(drStock.Item("ST_EXP")), TransformN(rnull(drStock.Item("ST_QTY")), 10, 3, True, ""), TransformN(rnull(drStock.Item("ST_SRT")), 10, m_IDecpos, True, ""), TransformN(rnull(drStock.Item("ST_mrp")), 10, m_IDecpos, True, ""), rnull(drStock.Item("ST_ID")), RnullS(drStock.Item("ST_BARCODE")), Format(Rnulld(drStock.Item("ST_DT")), "dd/MM/yyyy"))
         Next
