@@ -93,6 +93,7 @@ Partial Public Class TFRBilling
                 Exit For
             End If
         Next
+        If ChkPrint.Checked Then cReportDocument.Close() : cReportDocument.Dispose()
     End Sub
     ''' <summary>
     ''' Always prints straight to the printer with no preview. Subreport 0 gets the payment rows.
@@ -207,8 +208,8 @@ Partial Public Class TFRBilling
         If Not Billdata.BillExists = True Then Return
         If MsgBox("Do you want to Cancel this bill", MsgBoxStyle.YesNo + _
                   MsgBoxStyle.DefaultButton2 + MsgBoxStyle.Question) = vbYes Then
-            ' Always passes bill type 2 to CancelTFRBill.
-            Billdata.Billtype = 2
+            ' Passes the bill type chosen in the cancel panel to CancelTFRBill.
+            Billdata.Billtype = Trim(Str(CmbCtype.SelectedIndex + 1))
             Msg = BilldataFn.CancelTFRBill(Billdata, Trim(txtUserID.Text), Txtcancbrcod.Text)
             MsgBox(Msg)
         End If
