@@ -37,6 +37,9 @@ Partial Public Class TFRBilling
         ' Prints one uncollated copy of pages 1 to 999 straight to the report's printer, with no
         ' preview.
         CRViewer.PrintToPrinter(1, False, 1, 999)
+        CRViewer.Close()
+        CRViewer.Dispose()
+        TVOBILLVIEW.Dispose()
     End Sub
 
     Private Sub CmdSrpayPrint_Click(ByVal sender As Object, ByVal e As System.EventArgs)
