@@ -110,7 +110,11 @@ Public Class UnitSel
         ' Requires a current company row. Numeric cell indexes follow column position in the
         ' fetched table, not DisplayIndex, so reordering the service's columns changes what is
         ' read.
-        m_Invmenu = rnull((DgvVehicle.Rows(DgvVehicle.CurrentRow.Index).Cells("inv").Value))
+        Try
+            m_Invmenu = rnull((DgvVehicle.Rows(DgvVehicle.CurrentRow.Index).Cells("inv").Value))
+        Catch ex As Exception
+
+        End Try
         m_IDecpos = rnull(DgvVehicle(5, DgvVehicle.CurrentRow.Index).Value)
         m_sFirm = Trim(RnullS(DgvVehicle(1, DgvVehicle.CurrentRow.Index).Value))
         m_sFirmAdd = Trim(RnullS(DgvVehicle(2, DgvVehicle.CurrentRow.Index).Value))
@@ -245,7 +249,11 @@ Public Class UnitSel
         m_sUser = m_sUUser
         m_sPwd = Trim(RnullS(DgvYear(5, DgvYear.CurrentRow.Index).Value))
         m_Yearcode = (rnull(DgvYear.Rows(DgvYear.CurrentRow.Index).Cells("yr_slno").Value))
-        m_LocalPwd = RnullS(DgvYear.Rows(DgvYear.CurrentRow.Index).Cells("yr_localpwd").Value)
+        Try
+            m_LocalPwd = RnullS(DgvYear.Rows(DgvYear.CurrentRow.Index).Cells("yr_localpwd").Value)
+        Catch ex As Exception
+
+        End Try
 
         ' Example: server S1 and database D1 give "Server=S1;Initial Catalog=D1;User
         ' Id=...;Pwd=...". Both strings share the server and credentials; only the catalog
