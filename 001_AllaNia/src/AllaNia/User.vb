@@ -142,6 +142,8 @@ Public Class ClassUserFn
                 Userdata.UsrExists = False
             End If
         Catch ex As Exception
+            Userdata.UsrExists = False
+            MessageBox.Show(ex.Message & Environment.NewLine)
             Return
         End Try
     End Sub
@@ -602,11 +604,13 @@ Public Class ClassUserMasFn
 
                 Userdata.UsrExists = True
                 m_logedinDate = ds.Tables(0).Rows(0).Item("dt")
-                Userdata.Backdays = ds.Tables(0).Rows(0).Item("usr_backdays")
+                Userdata.Backdays = rnull(ds.Tables(0).Rows(0).Item("usr_backdays"))
             Else
                 Userdata.UsrExists = False
             End If
         Catch ex As Exception
+            Userdata.UsrExists = False
+            MessageBox.Show(ex.Message & Environment.NewLine)
         End Try
     End Sub
     Public Function DeleteData(ByVal UserName As String) As Boolean
