@@ -203,7 +203,9 @@ Partial Public Class UserMas
         If e.KeyCode = Keys.Delete Then
             ' DefaultButton2 makes Cancel the default, so pressing Enter does not remove the row.
             If MsgBox("Delete Row", MsgBoxStyle.OkCancel + MsgBoxStyle.DefaultButton2 + MsgBoxStyle.Information) = MsgBoxResult.Ok Then
-                dgvsupplier.Rows.Remove(dgvsupplier.CurrentRow)
+                If dgvsupplier.CurrentRow IsNot Nothing AndAlso Not dgvsupplier.CurrentRow.IsNewRow Then
+                    dgvsupplier.Rows.Remove(dgvsupplier.CurrentRow)
+                End If
             End If
         End If
     End Sub
