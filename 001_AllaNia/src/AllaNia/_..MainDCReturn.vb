@@ -407,7 +407,7 @@ L1:
                 TxtCrCode.Focus()
                 Exit Sub
             End If
-            If MsgBox("Do You Want to Exit", MsgBoxStyle.YesNo Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2) = vbYes Then Me.Close() Else Exit Sub
+            Me.Close()
         ElseIf e.KeyCode = Keys.Enter Then
             ' Enter moves on like Tab, except on buttons and grids, which keep Enter for
             ' themselves.
