@@ -291,7 +291,7 @@ Partial Public Class ProctMaster
     Private Sub txtcompany_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles TxtCompany.Validating
         ' Moving to the exit or new-code button skips the lookup, so the user can leave without a
         ' valid company.
-        If Me.ActiveControl?.Name = "btnexit" Or Me.ActiveControl?.Name = "BtnNewcode" Then Exit Sub
+        If Me.ActiveControl?.Name = "BtnExit" Or Me.ActiveControl?.Name = "BtnNewcode" Then Exit Sub
         compdatafn.GetComMas(Trim(TxtCompany.Text), compdata)
         ' An unknown code opens the search and cancels validation, which keeps focus in the box.
         ' If the search left a code, the queued Tab moves on and runs validation again with that
@@ -329,7 +329,7 @@ Partial Public Class ProctMaster
     End Sub
     Private Sub txtcategory_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Txtcategory.Validating
         ' This skips validation for the exit and new-code buttons, the same as the company box.
-        If Me.ActiveControl?.Name = "btnexit" Or Me.ActiveControl?.Name = "BtnNewcode" Then Exit Sub
+        If Me.ActiveControl?.Name = "BtnExit" Or Me.ActiveControl?.Name = "BtnNewcode" Then Exit Sub
         ProcatdataFn.GetProCatMas(Trim(Txtcategory.Text), Procatdata)
         If Not Procatdata.cCAT_exist Then
             m_srchprocat(Txtcategory)
