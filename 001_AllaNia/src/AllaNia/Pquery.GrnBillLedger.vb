@@ -135,6 +135,7 @@ Partial Public Class Pquery
 
             ' The print header takes Ledcode as the bill number, and this method never assigns it.
             LedView.OptionsPrint.RtfPageHeader = m_sFirm & vbCrLf & "Purchase Register Detailed of Bill No. " & Ledcode
+            LedView.GroupSummary.Clear()
             Dim item1 As New DevExpress.XtraGrid.GridGroupSummaryItem()
             item1.FieldName = "Amount"
             item1.SummaryType = DevExpress.Data.SummaryItemType.Sum

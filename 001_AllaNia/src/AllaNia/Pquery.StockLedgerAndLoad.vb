@@ -69,6 +69,7 @@ Partial Public Class Pquery
         ' The header names the bill from Ledcode, not from the code argument.
         LedView.OptionsPrint.RtfPageHeader = m_sFirm & vbNewLine & "Sales Register Detailed of Bill No. " & Ledcode
 
+        LedView.GroupSummary.Clear()
         ' Each group summary is repeated in the group footer under its own column. The matching
         ' SummaryItem on the column gives the grand total for the whole grid.
         Dim criteriaItem As New GridGroupSummaryItem()
