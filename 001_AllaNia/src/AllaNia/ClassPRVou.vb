@@ -36,7 +36,7 @@ End Class
 ''' </summary>
 Public Class ClassPRVouFn
 
-    Public Sub AddPRVou(ByVal tblDataObj As ClassPRVou, ByVal Det As String, ByVal Srv As DBService.DBService)
+    Public Function AddPRVou(ByVal tblDataObj As ClassPRVou, ByVal Det As String, ByVal Srv As DBService.DBService) As Boolean
         Try
             Dim Serializer As New XmlSerializer(GetType(ClassPRVou))
             Dim stbuilder As New System.IO.StringWriter()
@@ -48,10 +48,11 @@ Public Class ClassPRVouFn
             If blnCheck = False Then
                 MessageBox.Show("Not Saved")
             End If
+            Return blnCheck
         Catch
             MsgBox(Err.Description)
         End Try
-    End Sub
+    End Function
 
     Function Get_Vou(ByVal Srv As DBService.DBService) As Double
         Dim vouno As Double

@@ -136,7 +136,7 @@ Public Class ClassSV
 End Class
 Public Class ClassSVFn
 
-    Public Sub AddSv(ByVal tblDataObj As ClassSV, ByVal Det As String, ByVal Srv As DBService.DBService)
+    Public Function AddSv(ByVal tblDataObj As ClassSV, ByVal Det As String, ByVal Srv As DBService.DBService) As Boolean
         Try
             Dim Serializer As New XmlSerializer(GetType(ClassSV))
             Dim stbuilder As New System.IO.StringWriter()
@@ -147,11 +147,12 @@ Public Class ClassSVFn
             If blnCheck = False Then
                 MessageBox.Show("Not Saved")
             End If
+            Return blnCheck
         Catch
             MsgBox(Err.Description)
         End Try
-    End Sub
-    Public Sub AddSevou(ByVal tblDataObj As ClassSV, ByVal Det As String, ByVal Srv As DBService.DBService)
+    End Function
+    Public Function AddSevou(ByVal tblDataObj As ClassSV, ByVal Det As String, ByVal Srv As DBService.DBService) As Boolean
         Try
             Dim Serializer As New XmlSerializer(GetType(ClassSV))
             Dim stbuilder As New System.IO.StringWriter()
@@ -162,10 +163,11 @@ Public Class ClassSVFn
             If blnCheck = False Then
                 MessageBox.Show("Not Saved")
             End If
+            Return blnCheck
         Catch
             MsgBox(Err.Description)
         End Try
-    End Sub
+    End Function
 
 
     Public Sub GetSv(ByRef Vn As Double, ByVal Rctdata As ClassSV, ByRef Dt As DataTable, ByVal Srv As DBService.DBService)

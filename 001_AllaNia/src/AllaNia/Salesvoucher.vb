@@ -30,6 +30,7 @@ Public Class Salesvoucher
     Dim m_EditCol As Integer
     Public Shared i As Integer
     Dim ChequeDt As Date
+    Dim Saved As Boolean
 
     Private Sub Salesvoucher_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         ' Each activation restores the normal window state, so a minimized or maximized form comes
@@ -166,15 +167,16 @@ Public Class Salesvoucher
             ' Save stays disabled until ClearAll or a failed save sets it back to m_SvRight.
             CmdSave.Enabled = False
             Call SaveData()
-            ' SaveData shows its own error and then rethrows it, so ClearAll runs here only when
-            ' the save went through.
+            ' SaveData shows its own errors, so ClearAll runs here only when the save went
+            ' through.
+            If Not Saved Then CmdSave.Enabled = m_SvRight : Exit Sub
             Call ClearAll()
             Txtvou.Focus()
         Catch
-            CmdSave.Enabled = m_SvRight
         End Try
     End Sub
     Private Sub SaveData()
+        Saved = False
         Try
             Dim Hdt As Date
             Dim Spwriter As StringWriter
@@ -232,10 +234,9 @@ Public Class Salesvoucher
             RctData.Opcid = rnull(KtFlex1.get_TextMatrix(1, 13))
             RctData.Vouno = Val(Txtvou.Text)
             RctData.Det = Spwriter.ToString
-            RctDataFn.AddSv(RctData, RctData.Det, DbService1)
+            Saved = RctDataFn.AddSv(RctData, RctData.Det, DbService1)
         Catch
             MsgBox(Err.Description)
-            Throw
         End Try
     End Sub
     Sub scatter()
