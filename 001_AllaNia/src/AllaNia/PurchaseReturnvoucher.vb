@@ -39,6 +39,7 @@ Public Class PurchaseReturnvoucher
     Dim m_EditCol As Integer
     Public Shared i As Integer
     Dim ChequeDt As Date
+    Dim Saved As Boolean
 
     Private Sub PurchaseReturnvoucher_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         Me.WindowState = FormWindowState.Normal
@@ -263,11 +264,12 @@ Public Class PurchaseReturnvoucher
                     Exit Sub
                 End If
             End If
-            ' Save stays disabled until ClearAll sets it back to m_PrRight.
+            ' Save stays disabled while SaveData runs.
             CmdSave.Enabled = False
             SaveData()
-            ' SaveData reports its own errors and does not rethrow, so the form is cleared whether
-            ' or not the service call went through.
+            ' SaveData reports its own errors, so the form is cleared only when the voucher was
+            ' saved.
+            If Not Saved Then CmdSave.Enabled = m_PrRight : Exit Sub
             ClearAll()
             Txtvou.Focus()
         Catch
@@ -280,6 +282,7 @@ Public Class PurchaseReturnvoucher
     Private Sub SaveData()
         Dim dt1 As DateTime
         Dim dt2 As DateTime
+        Saved = False
         Try
             Dim oStringWriter As New System.IO.StringWriter()
             Dim Det As DataTable
@@ -384,7 +387,7 @@ Public Class PurchaseReturnvoucher
             RctData.Opcid = rnull(KtFlex1.get_TextMatrix(1, 13))
             RctData.Vouno = Val(Txtvou.Text)
             RctData.Det = oStringWriter.ToString()
-            RctDataFn.AddPRVou(RctData, RctData.Det, DbService1)
+            Saved = RctDataFn.AddPRVou(RctData, RctData.Det, DbService1)
 
         Catch
             MsgBox(Err.Description)
@@ -755,6 +758,7 @@ Get_br:
                 TxtNar.Focus()
             ElseIf Trim(RnullS(KtFlex1.get_TextMatrix(KtFlex1.Row, 1))) = Trim(TxtCode.Text) Then
                 LblError.Text = "Duplicate Code"
+                MsgBox(LblError.Text)
                 LblError.Text = ""
                 KtFlex1.Valid = False
             Else
@@ -1192,9 +1196,10 @@ NextBill:
             For Each Bc_Cell In ColGrid.Rows
                 If Not rnull(Bc_Cell.Cells("adjamt").Value) + rnull(Bc_Cell.Cells("disamt").Value) = 0 Then
                     Try
-                        ' CDate reads the dd/MM/yyyy text under the current culture. Each add has
-                        ' its own Try so one failing bill does not stop the rest.
-                        RctDataFn.AddHashcol("06", Val(Txtvou.Text), ComputerName(), slno, RnullS(Bc_Cell.Cells("billno").Value), CDate(Bc_Cell.Cells("billdt").Value), rnull(Bc_Cell.Cells("adjamt").Value), rnull(Bc_Cell.Cells("disamt").Value), 0, 0, Code, RnullS(Bc_Cell.Cells("avtyp").Value), rnull(Bc_Cell.Cells("avno").Value), rnull(Bc_Cell.Cells("asn").Value), Acid, Val(TxtBc.Tag), DbService1)
+                        ' The bill date text is parsed with the same dd/MM/yyyy pattern it was
+                        ' formatted with. Each add has its own Try so one failing bill does not
+                        ' stop the rest.
+                        RctDataFn.AddHashcol("06", Val(Txtvou.Text), ComputerName(), slno, RnullS(Bc_Cell.Cells("billno").Value), Date.ParseExact(RnullS(Bc_Cell.Cells("billdt").Value), "dd/MM/yyyy", Globalization.CultureInfo.CurrentCulture), rnull(Bc_Cell.Cells("adjamt").Value), rnull(Bc_Cell.Cells("disamt").Value), 0, 0, Code, RnullS(Bc_Cell.Cells("avtyp").Value), rnull(Bc_Cell.Cells("avno").Value), rnull(Bc_Cell.Cells("asn").Value), Acid, Val(TxtBc.Tag), DbService1)
                     Catch
                         MessageBox.Show(Err.Description)
                     End Try
