@@ -47,6 +47,7 @@ Public Class SEvoucher
     ''' </summary>
     Public Shared i As Integer
     Dim ChequeDt As Date
+    Dim Saved As Boolean
     Private Sub Salesvoucher_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         Me.WindowState = FormWindowState.Normal
     End Sub
@@ -232,8 +233,9 @@ Public Class SEvoucher
             End If
             ' Save is disabled before saving. ClearAll turns it back on according to m_SvRight.
             CmdSave.Enabled = False
-            ' SaveData shows its own errors and does not rethrow, so ClearAll runs in every case.
+            ' SaveData shows its own errors, so ClearAll runs only when the save went through.
             SaveData()
+            If Not Saved Then CmdSave.Enabled = m_SvRight : Exit Sub
             ClearAll()
 
             Txtvou.Focus()
@@ -241,6 +243,7 @@ Public Class SEvoucher
         End Try
     End Sub
     Private Sub SaveData()
+        Saved = False
         Try
 
             Dim od As Date
@@ -315,7 +318,7 @@ Public Class SEvoucher
             RctData.Opcid = rnull(KtFlex1.get_TextMatrix(1, 13))
             RctData.Vouno = Val(Txtvou.Text)
             RctData.Det = sWriter.ToString
-            RctDataFn.AddSevou(RctData, RctData.Det, DbService1)
+            Saved = RctDataFn.AddSevou(RctData, RctData.Det, DbService1)
         Catch
             MsgBox(Err.Description)
         End Try
@@ -481,6 +484,7 @@ Public Class SEvoucher
     Public Sub ClearAll()
         Try
             CmdSave.Enabled = m_SvRight
+            Editing = False
             TxtNar.Text = ""
             TxtRem.Text = ""
             Txtvou.Text = ""
@@ -538,6 +542,7 @@ Public Class SEvoucher
             End If
             ' Fills RctData and SpDt. Its VouExists result also decides later whether the save is
             ' an edit or a new voucher.
+            Editing = False
             RctDataFn.GetSevou(Val(Txtvou.Text), RctData, SpDt, DbService1)
             If Not RctData.VouExists Then
                 e.Cancel = True
@@ -627,7 +632,7 @@ Public Class SEvoucher
             Arowx = KtFlex1.Col
             KtFlex1.Edit = True
             KtFlex1.Refresh()
-            KtFlex1.CtlText = KtFlex1.get_TextMatrix(KtFlex1.Rows, KtFlex1.Col)
+            KtFlex1.CtlText = KtFlex1.get_TextMatrix(KtFlex1.Row, KtFlex1.Col)
             KtFlex1.Col = Arowx
             KtFlex1.Focus()
         End If
