@@ -38,6 +38,7 @@ Public Class SalesReturnvoucher
     Dim m_EditingRow, m_EditCol As Integer
     Public Shared i As Integer
     Dim ChequeDt As DateTime
+    Dim Saved As Boolean
 
     Private Sub SalesReturnvoucher_Activated(sender As Object, e As EventArgs) Handles Me.Activated
         ' A minimise or maximise from the header buttons is undone when the form is activated
@@ -197,11 +198,11 @@ Public Class SalesReturnvoucher
                 KtFlex1.Focus()
                 Exit Sub
             End If
-            ' SaveData shows its own errors and does not rethrow. The form is therefore cleared
-            ' and a new number fetched whether or not the save went through, and ClearAll enables
-            ' CmdSave again.
+            ' SaveData shows its own errors. The form is cleared and a new number fetched only
+            ' when the save went through, and ClearAll enables CmdSave again.
             CmdSave.Enabled = False
             SaveData()
+            If Not Saved Then CmdSave.Enabled = m_SrRight : Exit Sub
             ClearAll()
             Txtvou.Focus()
         Catch
@@ -209,6 +210,7 @@ Public Class SalesReturnvoucher
     End Sub
 
     Private Sub SaveData()
+        Saved = False
         Try
             Dim j As Integer
             Dim Lndt As Date
@@ -270,7 +272,7 @@ Public Class SalesReturnvoucher
             RctData.Opcid = rnull(KtFlex1.get_TextMatrix(1, 13))
             RctData.Vouno = Val(Txtvou.Text)
             RctData.Det = Sw.ToString
-            RctDataFn.AddSRv(RctData, RctData.Det, DbService1)
+            Saved = RctDataFn.AddSRv(RctData, RctData.Det, DbService1)
         Catch
             MsgBox(Err.Description)
         End Try
@@ -407,7 +409,7 @@ Public Class SalesReturnvoucher
         Try
             If ColGrid.Tag = "Y" Then Exit Sub
             If e.KeyCode = Keys.Space Then
-                If ColGrid.CurrentCell.ColumnIndex = 8 Then
+                If ColGrid.CurrentCell.ColumnIndex = 10 Then
                     If ColGrid.Rows(ColGrid.CurrentCell.RowIndex).Cells("Sel").Value = True Then
                         ColGrid.Rows(ColGrid.CurrentCell.RowIndex).Cells("Adjamt").Value = 0
                     Else
@@ -453,7 +455,7 @@ Public Class SalesReturnvoucher
     Private Function CheckColtotal() As Boolean
         Try
             If Val(LblBal.Text) < 0 Then
-                KtFlex1.set_TextMatrix(KtFlex1.Row, 5, TransformN(Val(LblAdj.Text), 12, m_IDecpos, True, ""))
+                KtFlex1.set_TextMatrix(KtFlex1.Row, 6, TransformN(Val(LblAdj.Text), 12, m_IDecpos, True, ""))
                 Return True
             End If
             Return True
