@@ -5,7 +5,7 @@ Namespace allaNia
 ''' </summary>
 Public Class ClassPuVouFn
 
-    Public Sub AddPuVou(ByVal tblDataObj As ClassPUVou, ByVal Det As String, ByVal Srv As DBService.DBService)
+    Public Function AddPuVou(ByVal tblDataObj As ClassPUVou, ByVal Det As String, ByVal Srv As DBService.DBService) As Boolean
         Try
             Dim Serializer As New XmlSerializer(GetType(ClassPUVou))
             Dim stbuilder As New System.IO.StringWriter()
@@ -17,10 +17,11 @@ Public Class ClassPuVouFn
             If blnCheck = False Then
                 MessageBox.Show("Not Saved")
             End If
+            Return blnCheck
         Catch
             MsgBox(Err.Description)
         End Try
-    End Sub
+    End Function
 
     Function Get_Vou(ByVal Srv As DBService.DBService) As Double
         Dim vouno As Double

@@ -32,6 +32,7 @@ Public Class Purchasevoucher
     Dim m_EditCol As Integer
     Public Shared i As Integer
     Dim ChequeDt As Date
+    Dim Saved As Boolean
     Private Sub Purchasevoucher_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         Me.WindowState = FormWindowState.Normal
     End Sub
@@ -262,10 +263,10 @@ Public Class Purchasevoucher
             End If
 
             CmdSave.Enabled = False
-            ' SaveData shows its own errors and returns normally, so ClearAll and the refocus
-            ' below run whether or not the save went through. ClearAll re-enables Save according
-            ' to m_PuRight.
+            ' SaveData shows its own errors, so ClearAll and the refocus below run only when the
+            ' save went through. ClearAll re-enables Save according to m_PuRight.
             SaveData()
+            If Not Saved Then CmdSave.Enabled = m_PuRight : Exit Sub
             ClearAll()
             Txtvou.Focus()
 
@@ -277,6 +278,7 @@ Public Class Purchasevoucher
     ''' rows with a non-blank account code are sent.
     ''' </summary>
     Private Sub SaveData()
+        Saved = False
         Try
 
             Dim le_sn As String, RI As Integer, C, r As Integer, acid As Integer, lechdt, ledt As Date, s, untyp, Rc As String, I As Integer, lecldt As Date, j As Integer, D As Object, K As Integer, Accode As String, ESTR As String
@@ -358,7 +360,7 @@ Public Class Purchasevoucher
             RctData.Vouno = Val(Txtvou.Text)
             RctData.Det = writer.ToString()
 
-            RctDataFn.AddPuVou(RctData, RctData.Det, DbService1)
+            Saved = RctDataFn.AddPuVou(RctData, RctData.Det, DbService1)
 
 
         Catch
@@ -737,7 +739,7 @@ Public Class Purchasevoucher
                 TxtNar.Focus()
             ElseIf Trim(RnullS(KtFlex1.TextMatrix(KtFlex1.Row, 1))) = Trim(TxtCode.Text) Then
                 LblError.Text = "Duplicate Code"
-
+                MsgBox(LblError.Text)
 
                 LblError.Text = ""
 
