@@ -217,7 +217,7 @@ Public Class ClassSVFn
         End Try
     End Sub
 
-    Public Sub AddRevou(ByVal tblDataObj As ClassSV, ByVal Det As String, ByVal Srv As DBService.DBService)
+    Public Function AddRevou(ByVal tblDataObj As ClassSV, ByVal Det As String, ByVal Srv As DBService.DBService) As Boolean
         Try
             Dim Serializer As New XmlSerializer(GetType(ClassSV))
             Dim stbuilder As New System.IO.StringWriter()
@@ -229,10 +229,11 @@ Public Class ClassSVFn
             If blnCheck = False Then
                 MessageBox.Show("Not Saved")
             End If
+            Return blnCheck
         Catch
             MsgBox(Err.Description)
         End Try
-    End Sub
+    End Function
 
     Public Sub GetRevou(ByRef Vn As Double, ByVal Rctdata As ClassSV, ByRef Dt As DataTable, ByVal Srv As DBService.DBService)
         Dim Dtset As New DataSet

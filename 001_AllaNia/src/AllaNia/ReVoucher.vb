@@ -48,6 +48,7 @@ Public Class ReVoucher
     ''' </summary>
     Public Shared i As Integer
     Dim ChequeDt As Date
+    Dim Saved As Boolean
     Private Sub ReVoucher_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         Me.WindowState = FormWindowState.Normal
     End Sub
@@ -181,8 +182,9 @@ Public Class ReVoucher
             End If
             ' Save is disabled before saving. ClearAll turns it back on according to m_SrRight.
             CmdSave.Enabled = False
-            ' SaveData shows its own errors and does not rethrow, so ClearAll runs in every case.
+            ' SaveData shows its own errors, so ClearAll runs only when the save went through.
             SaveData()
+            If Not Saved Then CmdSave.Enabled = m_SrRight : Exit Sub
             ClearAll()
 
             Txtvou.Focus()
@@ -190,6 +192,7 @@ Public Class ReVoucher
         End Try
     End Sub
     Private Sub SaveData()
+        Saved = False
         Try
 
             Dim od As Date
@@ -264,7 +267,7 @@ Public Class ReVoucher
             RctData.Opcid = rnull(KtFlex1.get_TextMatrix(1, 13))
             RctData.Vouno = Val(Txtvou.Text)
             RctData.Det = sWriter.ToString
-            RctDataFn.AddRevou(RctData, RctData.Det, DbService1)
+            Saved = RctDataFn.AddRevou(RctData, RctData.Det, DbService1)
         Catch
             MsgBox(Err.Description)
         End Try
@@ -430,6 +433,7 @@ Public Class ReVoucher
     Public Sub ClearAll()
         Try
             CmdSave.Enabled = m_SrRight
+            Editing = False
             TxtNar.Text = ""
             TxtRem.Text = ""
             Txtvou.Text = ""
@@ -487,6 +491,7 @@ Public Class ReVoucher
             End If
             ' Fills RctData and SpDt. Its VouExists result also decides later whether the save is
             ' an edit or a new voucher.
+            Editing = False
             RctDataFn.GetRevou(Val(Txtvou.Text), RctData, SpDt, DbService1)
             If Not RctData.VouExists Then
                 e.Cancel = True
@@ -576,7 +581,7 @@ Public Class ReVoucher
             Arowx = KtFlex1.Col
             KtFlex1.Edit = True
             KtFlex1.Refresh()
-            KtFlex1.CtlText = KtFlex1.get_TextMatrix(KtFlex1.Rows, KtFlex1.Col)
+            KtFlex1.CtlText = KtFlex1.get_TextMatrix(KtFlex1.Row, KtFlex1.Col)
             KtFlex1.Col = Arowx
             KtFlex1.Focus()
         End If
