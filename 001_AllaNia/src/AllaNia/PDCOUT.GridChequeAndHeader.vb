@@ -60,6 +60,7 @@ Partial Public Class PDCOUT
             ' A row may not use the same account as the header code in TxtCode.
             If Trim(RnullS(KtFlex1.TextMatrix(KtFlex1.Row, 1))) = Trim(TxtCode.Text) Then
                 LblError.Text = "Duplicate Code"
+                MsgBox(LblError.Text)
                 LblError.Text = ""
                 KtFlex1.Valid = False
             Else

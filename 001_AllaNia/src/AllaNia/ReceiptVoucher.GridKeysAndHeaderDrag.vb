@@ -142,6 +142,7 @@ Partial Public Class ReceiptVoucher
                 TxtNar.Focus()
             ElseIf Trim(RnullS(KtFlex1.TextMatrix(KtFlex1.Row, 1))) = Trim(TxtCode.Text) Then
                 LblError.Text = "Duplicate Code"
+                MsgBox(LblError.Text)
                 LblError.Text = ""
                 KtFlex1.Valid = False
             Else
