@@ -45,7 +45,7 @@ Partial Public Class BRPDCinZENNOMEX
             ProfitDataFn.Get_Profit(Trim(RnullS(KtFlex1.TextMatrix(KtFlex1.Row, KtFlex1.Col))), Profitdata, DbService1)
             If Profitdata.PrExists = False Then
                 If Len(Trim(RnullS(KtFlex1.TextMatrix(KtFlex1.Row, KtFlex1.Col)))) <> 0 Then
-                    LblError.Text = Trim(RnullS(KtFlex1.TextMatrix(KtFlex1.Row, 1)))
+                    LblError.Text = Trim(RnullS(KtFlex1.TextMatrix(KtFlex1.Row, KtFlex1.Col)))
                     m_SrchPROFIT(LblError)
                     KtFlex1.CtlText = LblError.Text
                     KtFlex1.TextMatrix(KtFlex1.Row, KtFlex1.Col) = LblError.Text
