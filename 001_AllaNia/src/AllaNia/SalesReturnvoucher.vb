@@ -475,7 +475,7 @@ Public Class SalesReturnvoucher
                 If Not rnull(r.Cells("adjamt").Value) + rnull(r.Cells("disamt").Value) = 0 Then
                     ' A failure on one row is shown and the loop goes on with the next row.
                     Try
-                        RctDataFn.AddHashcol("07", Val(Txtvou.Text), ComputerName, slno, RnullS(r.Cells("billno").Value), r.Cells("billdt").Value, rnull(r.Cells("adjamt").Value), rnull(r.Cells("disamt").Value), 0, 0, Code, "1", RnullS(r.Cells("avtyp").Value), rnull(r.Cells("avno").Value), rnull(r.Cells("asn").Value), Acid, Val(TxtBc.Tag), DbService1)
+                        RctDataFn.AddHashcol("07", Val(Txtvou.Text), ComputerName, slno, RnullS(r.Cells("billno").Value), Date.ParseExact(RnullS(r.Cells("billdt").Value), "dd/MM/yyyy", Globalization.CultureInfo.CurrentCulture), rnull(r.Cells("adjamt").Value), rnull(r.Cells("disamt").Value), 0, 0, Code, "1", RnullS(r.Cells("avtyp").Value), rnull(r.Cells("avno").Value), rnull(r.Cells("asn").Value), Acid, Val(TxtBc.Tag), DbService1)
                     Catch
                         MessageBox.Show(Err.Description)
                     End Try
