@@ -269,7 +269,7 @@ Partial Public Class BillEdit
             BtnUpdate_Click(Me, e)
         ElseIf e.KeyCode = Keys.F7 Then
             BtnSub_Click(Me, e)
-        ElseIf e.KeyCode = (Keys.Alt + Keys.C) Then
+        ElseIf e.KeyData = (Keys.Alt Or Keys.C) Then
             Btnsave_Click(Me, e)
         End If
     End Sub
