@@ -317,9 +317,9 @@ Public Class Assemb
             Dim M = 1
             For M = 1 To Len(Lcstr)
                 Try
-                    SendKeys.Send(Mid(Lcstr, M, 1))
+                    SendKeys.Send(If("+^~{}".Contains(Mid(Lcstr, M, 1)), "{" & Mid(Lcstr, M, 1) & "}", Mid(Lcstr, M, 1)))
                 Catch ex As Exception
-                    ' A character that SendKeys refuses, such as a lone brace, throws, and a "-"
+                    ' A character that SendKeys refuses throws, and a "-"
                     ' is typed in its place.
                     SendKeys.Send("-")
                 End Try

@@ -33,10 +33,10 @@ Partial Public Class JOBBILL
                 ' SendKeys reads % as the Alt modifier, so it is sent as the word instead.
                 Sstr = Replace(Sstr, "%", " PERCENT")
                 For i = 1 To Len(Sstr)
-                    ' Characters SendKeys cannot send, such as an unmatched brace, throw. A dash
+                    ' Characters SendKeys cannot send throw. A dash
                     ' goes in their place so the retyped text keeps its length.
                     Try
-                        SendKeys.Send(Mid(Sstr, i, 1))
+                        SendKeys.Send(If("+^~{}".Contains(Mid(Sstr, i, 1)), "{" & Mid(Sstr, i, 1) & "}", Mid(Sstr, i, 1)))
                     Catch ex As Exception
                         SendKeys.Send("-")
                     End Try
