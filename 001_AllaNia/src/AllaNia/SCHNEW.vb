@@ -68,16 +68,18 @@ Public Class SCHNew
     End Sub
     Private Sub BatchStock_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
-            ' The exit prompt appears only when neither flag is set. While a schedule or ledger is
-            ' up, Escape clears Schflg instead of closing the form.
-            If Schflg = False And LedFlg = False Then
+            ' The exit prompt appears unless a ledger is up. From a ledger, Escape goes back to the
+            ' schedule already held in Ldt.
+            If LedFlg = False Then
                 ' DefaultButton2 makes No the default, so a stray Enter does not close the form.
                 If MsgBox("Do You Want to Exit", MsgBoxStyle.YesNo + MsgBoxStyle.Question + MsgBoxStyle.DefaultButton2) = vbYes Then
                     Me.Close()
                     Return
                 End If
             Else
-                Schflg = False
+                LedFlg = False
+                Schflg = True
+                Display_Schdule()
             End If
         ElseIf e.KeyCode = Keys.Enter Then
             ' Buttons and DataGridView keep their own Enter handling. Everywhere else Enter acts
@@ -235,9 +237,9 @@ Public Class SCHNew
 
     Private Sub Button1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button1.Click
         ' LedFlg is tested before Schflg, so the ledger header wins if both are set. The ledger
-        ' header always starts at AcEntryStartDate, whatever ChkCum or MskDtf say.
+        ' header starts at AcStartDate in cumulative mode and at MskDtf otherwise, as Get_Ledger does.
         If LedFlg Then
-            LedView.OptionsPrint.RtfPageHeader = m_sFirm & vbCrLf & "Ledger of " & Acname & " from " & Format(m_Sysc.AcEntryStartDate, "dd/MM/yyyy") & " To " & Format(MskDtt.Value, "dd/MM/yyyy")
+            LedView.OptionsPrint.RtfPageHeader = m_sFirm & vbCrLf & "Ledger of " & Acname & " from " & IIf(ChkCum.Checked, Format(m_Sysc.AcStartDate, "dd/MM/yyyy"), Format(MskDtf.Value, "dd/MM/yyyy")) & " To " & Format(MskDtt.Value, "dd/MM/yyyy")
             LedView.ShowRibbonPrintPreview()
             Return
         End If
@@ -356,7 +358,7 @@ Public Class SCHNew
         svi1.SummaryType = DevExpress.Data.SummaryItemType.Sum
         svi1.ShowInGroupColumnFooter = SchView.Columns.Item("Credit")
 
-        SchView.GroupPanelText = True
+        SchView.OptionsView.ShowGroupPanel = True
         GridControl1.MainView = SchView
         CType(SchView.Columns.ColumnByFieldName("Debit"), Columns.GridColumn).SummaryItem.SummaryType = DevExpress.Data.SummaryItemType.Sum
         ' The footer format follows the decimal setting. With m_Idecpos = 2 it is "Total: {0:n2}",
@@ -389,14 +391,14 @@ Public Class SCHNew
     ''' </summary>
     Private Sub Get_Ledger(ByVal Code As String)
         Dim ds As New DataSet
-        LedFlg = True
-        Schflg = False
         Dim Achead As String = ""
         If m_UserTyp <> 0 Then
             If DbService1.CheckLocked(m_Constring, Trim(Code), m_LogedinUser) > 0 Then
                 Return
             End If
         End If
+        LedFlg = True
+        Schflg = False
 
         ' Cumulative mode starts at AcStartDate; otherwise the range starts at MskDtf. The same
         ' code is passed as both ends of the account range.
