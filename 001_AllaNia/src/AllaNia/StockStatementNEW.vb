@@ -265,9 +265,9 @@ Public Class StockStatementNEW
         GridV()
     End Sub
     Private Sub GridV()
-        ' This local hides the field Mrow, so the statement always refocuses row handle 0.
+        ' This local takes the saved field Mrow, so the statement refocuses that row handle.
         Dim Mrow As Integer
-        Mrow = 0
+        Mrow = Me.Mrow
         GridView1.Columns.Clear()
         LedView.Columns.Clear()
         GridControl1.DataSource = Nothing
@@ -499,6 +499,7 @@ Public Class StockStatementNEW
             End If
             LblBc.Text = Brdata.Brnm
         Catch ex As Exception
+            e.Cancel = True
         End Try
     End Sub
 
