@@ -108,7 +108,7 @@ Public Class SupPayNew
         Dim itm As String
         Dim ds As New DataSet
         Dim sdat As String
-        Dim Refno, Code As String
+        Dim Refno, Code, Name As String
         Dim amt As Double
         ' Columns are cleared so the grid rebuilds them from the new M_Dt when DataSource is set
         ' below.
@@ -243,8 +243,13 @@ Public Class SupPayNew
     Private Sub BtnGenerate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnOk.Click
         ' Show stays disabled while the service call and grid rebuild run.
         BtnOk.Enabled = False
-        Load_Details()
-        BtnOk.Enabled = True
+        Try
+            Load_Details()
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        Finally
+            BtnOk.Enabled = True
+        End Try
     End Sub
     Private Sub btnexit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnClose.Click
         Me.Close()
