@@ -64,7 +64,7 @@ Public Class UnAdjPay
         ElseIf e.KeyCode = Keys.Enter Then
             ' Enter moves to the next control like Tab. Buttons and grids are left alone so that
             ' Enter still acts on them.
-            If TypeOf Me.ActiveControl Is Button Or TypeOf Me.ActiveControl Is DataGridView Then Exit Sub
+            If TypeOf Me.ActiveControl Is Button Or TypeOf Me.ActiveControl Is DataGridView Or TypeOf Me.ActiveControl Is GridControl Then Exit Sub
             SendKeys.Send("{tab}")
         ElseIf e.KeyCode = Keys.F3 Then
             ' Inside TxtCode, F3 runs the account search in TxtCode_KeyDown, so the find panel is
@@ -236,7 +236,11 @@ Public Class UnAdjPay
     Private Sub BtnGenerate_Click(sender As System.Object, e As System.EventArgs) Handles BtnOk.Click
         ' Stays disabled while Load_Details runs, so a second click cannot start another load.
         BtnOk.Enabled = False
-        Load_Details()
+        Try
+            Load_Details()
+        Catch ex As Exception
+            MsgBox(ex.Message)
+        End Try
 
 
         BtnOk.Enabled = True
@@ -372,7 +376,7 @@ Public Class UnAdjPay
     Private Sub GridView1_CustomColumnDisplayText(sender As Object, e As CustomColumnDisplayTextEventArgs) Handles GridView1.CustomColumnDisplayText
         Try
             ' Zero amounts show as blank cells. The stored value remains 0.
-            If e.Column.ToString = "s_dr" Then
+            If e.Column.FieldName = "s_dr" Then
                 If rnull(e.Value) = 0 Then
                     e.DisplayText = ""
                 End If
