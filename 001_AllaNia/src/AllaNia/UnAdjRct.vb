@@ -122,11 +122,11 @@ Public Class UnAdjRct
         M_Dt.Columns.Add(New DataColumn("s_vtyp", GetType(String)))
         M_Dt.Columns.Add(New DataColumn("s_vou", GetType(String)))
         DbService1.Url = m_URL
-        ' Dates go to the service as yyyy-MM-dd text, so the request does not depend on the user's
-        ' date format. The branch is trimmed, but the account code is sent exactly as typed.
-        Dim St As String = DbService1.GetUNADJRCT(m_Constring, Format(MskDtf.Value, "yyyy-MM-dd"), Format(MskDtt.Value, "yyyy-MM-dd"), Trim(txtBc.Text), TxtCode.Text, "SERVICE_USER", "SERVICE_PASSWORD")
-        Ds = XMLToDataSet(St, "")
         Try
+            ' Dates go to the service as yyyy-MM-dd text, so the request does not depend on the user's
+            ' date format. The branch is trimmed, but the account code is sent exactly as typed.
+            Dim St As String = DbService1.GetUNADJRCT(m_Constring, Format(MskDtf.Value, "yyyy-MM-dd"), Format(MskDtt.Value, "yyyy-MM-dd"), Trim(txtBc.Text), TxtCode.Text, "SERVICE_USER", "SERVICE_PASSWORD")
+            Ds = XMLToDataSet(St, "")
             ' If the reply holds no table, this throws inside the Try, and the grid stays cleared
             ' from the start of this method.
             Dt = Ds.Tables(0)
@@ -349,7 +349,7 @@ Public Class UnAdjRct
     Private Sub GridView1_CustomColumnDisplayText(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.CustomColumnDisplayTextEventArgs) Handles GridView1.CustomColumnDisplayText
         Try
             ' Zero amounts show as blank cells.
-            If e.Column.ToString = "s_dr" Then
+            If e.Column.FieldName = "s_dr" Then
                 If rnull(e.Value) = 0 Then e.DisplayText = ""
             End If
         Catch ex As Exception
