@@ -82,9 +82,9 @@ Public Class SCHNew
                 Display_Schdule()
             End If
         ElseIf e.KeyCode = Keys.Enter Then
-            ' Buttons and DataGridView keep their own Enter handling. Everywhere else Enter acts
+            ' Buttons and grids keep their own Enter handling. Everywhere else Enter acts
             ' as Tab.
-            If TypeOf Me.ActiveControl Is Button Or TypeOf Me.ActiveControl Is System.Windows.Forms.DataGridView Then
+            If TypeOf Me.ActiveControl Is Button Or TypeOf Me.ActiveControl Is System.Windows.Forms.DataGridView Or TypeOf Me.ActiveControl Is GridControl Then
                 Return
             Else
                 SendKeys.Send("{tab}")

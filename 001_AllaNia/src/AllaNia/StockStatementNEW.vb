@@ -98,9 +98,9 @@ Public Class StockStatementNEW
                 Exit Sub
             End If
         ElseIf e.KeyCode = Keys.Enter Then
-            ' Enter acts as Tab, except on buttons and DataGridView, where it keeps its normal
+            ' Enter acts as Tab, except on buttons and grids, where it keeps its normal
             ' action.
-            bVal = TypeOf ActiveControl Is Button Or TypeOf ActiveControl Is DataGridView
+            bVal = TypeOf ActiveControl Is Button Or TypeOf ActiveControl Is DataGridView Or TypeOf ActiveControl Is GridControl
             If bVal = True Then Exit Sub
             SendKeys.Send("{tab}")
         Else

@@ -50,8 +50,8 @@ Public Class SupPayNew
             End If
             Schflg = False
         ElseIf e.KeyCode = Keys.Enter Then
-            ' Enter moves focus like Tab, except on buttons and DataGridView controls.
-            If TypeOf (Me.ActiveControl) Is System.Windows.Forms.Button Or TypeOf (Me.ActiveControl) Is System.Windows.Forms.DataGridView Then Exit Sub
+            ' Enter moves focus like Tab, except on buttons and grids.
+            If TypeOf (Me.ActiveControl) Is System.Windows.Forms.Button Or TypeOf (Me.ActiveControl) Is System.Windows.Forms.DataGridView Or TypeOf (Me.ActiveControl) Is DevExpress.XtraGrid.GridControl Then Exit Sub
             SendKeys.Send("{tab}")
         ElseIf e.KeyCode = Keys.F3 Then
             ' F3 opens the find panel on the main grid.

@@ -49,8 +49,8 @@ Public Class UnAdjRct
             End If
             Schflg = False
         ElseIf e.KeyCode = Keys.Enter Then
-            ' Enter acts as Tab on every control except buttons, which keep Enter as a click.
-            If TypeOf Me.ActiveControl Is Button Or TypeOf Me.ActiveControl Is DataGridView Then
+            ' Enter acts as Tab on every control except buttons and grids, which keep their own Enter.
+            If TypeOf Me.ActiveControl Is Button Or TypeOf Me.ActiveControl Is DataGridView Or TypeOf Me.ActiveControl Is DevExpress.XtraGrid.GridControl Then
                 Exit Sub
             Else
                 SendKeys.Send("{tab}")
