@@ -439,7 +439,7 @@ Namespace allaNia
                 BtnUpdate_Click(Me, e)
             ElseIf e.KeyCode = Keys.F7 Then
                 BtnSub_Click(Me, e)
-            ElseIf e.KeyCode = (Keys.C Or Keys.Alt) Then
+            ElseIf e.KeyData = (Keys.C Or Keys.Alt) Then
                 Btnsave_Click(Me, e)
             End If
 
