@@ -26,7 +26,7 @@ Partial Public Class CreditNote
 
     Private Sub CreditNote_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Escape Then
-            If MsgBox("Do You Want to Exit", MsgBoxStyle.YesNo Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2) = vbYes Then Me.Close() Else Exit Sub
+            Me.Close()
         ElseIf e.KeyCode = Keys.Enter Then
             ' Enter moves on like Tab, except on buttons and grids, which keep Enter for
             ' themselves.
