@@ -325,7 +325,7 @@ nxt:
     Private Sub RptView_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles RptView.KeyDown
         ' Enter shows the item grid over the register and fills it with the current bill's
         ' lines.
-        If e.KeyCode = Keys.Enter Then
+        If e.KeyCode = Keys.Enter AndAlso RptView.CurrentRow IsNot Nothing Then
             DgvItem.Visible = True
             Load_ItemDetails()
         End If
