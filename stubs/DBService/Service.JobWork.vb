@@ -507,9 +507,10 @@ Partial Public Class DBService
         Return RentalPrint(sC, No, Brcod)
     End Function
 
-    ''' <summary>The documents listed for rental Code (the grid reads DT_SLNO, DT_DES, DT_DT, DT_EDT, DT_FILENAME).</summary>
+    ''' <summary>The documents listed for rental Code: the four columns the rental screens' document grid counts on
+    ''' (DT_SLNO, DT_DES, DT_DT, DT_FILENAME; its picked path and name follow at 4 and 5, View and Browse at 6 and 7).</summary>
     Public Function fvGetRentDocuTrn(ByVal Code As String, ByVal TS As String) As DataSet
-        Return GetDataSet(TS, "select DT_SLNO, DT_DES, DT_DT, DT_EDT, DT_FILENAME from rentdocutrn where dt_rhno = @code order by dt_slno", "code", Trim(Code))
+        Return GetDataSet(TS, "select DT_SLNO, DT_DES, DT_DT, DT_FILENAME from rentdocutrn where dt_rhno = @code order by dt_slno", "code", Trim(Code))
     End Function
 
     ''' <summary>Replaces rental Code's (id Id) document list with the rows of the grid's table that have a name.</summary>
