@@ -62,7 +62,7 @@ Public Class PurchaseFaultTests
                    Dim first = f.KtFlex1.get_TextMatrix(1, 15)
                    f.BtnSeRate.PerformClick()
                    Assert.Equal(1, f.DgBarcode.Rows.Count)
-                   f.DgBarcode.Rows(0).Cells("rt_srt").Value = "15"
+                   TypeCell(f.DgBarcode, 0, "rt_srt", "15")
                    f.BtnPrint.PerformClick()
                    Assert.Equal(15.0, Val(f.KtFlex1.get_TextMatrix(2, 15)))
                    Assert.Equal(first, f.KtFlex1.get_TextMatrix(1, 15))

@@ -9,6 +9,9 @@ Partial Public Class Purchase
     ''' </summary>
     Private Sub txtVouNo_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtVouNo.Validating
         On Error Resume Next
+        ' Mono validates this box again when a selling rate's edit ends in DgBarcode; the voucher
+        ' shown is loaded already, and loading it anew cleared the GRN's lines.
+        If ActiveControl Is DgBarcode Then Exit Sub
         If Len(Trim(txtVouNo.Text)) = 0 Then
             e.Cancel = True
             Exit Sub
