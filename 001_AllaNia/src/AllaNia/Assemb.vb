@@ -317,7 +317,7 @@ Public Class Assemb
             Dim M = 1
             For M = 1 To Len(Lcstr)
                 Try
-                    SendKeys.Send(If("+^~{}".Contains(Mid(Lcstr, M, 1)), "{" & Mid(Lcstr, M, 1) & "}", Mid(Lcstr, M, 1)))
+                    SendKeys.Send(SendKeysChar(Mid(Lcstr, M, 1)))
                 Catch ex As Exception
                     ' A character that SendKeys refuses throws, and a "-"
                     ' is typed in its place.

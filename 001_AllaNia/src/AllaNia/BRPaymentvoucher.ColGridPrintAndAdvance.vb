@@ -437,7 +437,7 @@ Partial Public Class BRPaymentvoucher
 
                 For i = 1 To Len(s)
                     Try
-                        System.Windows.Forms.SendKeys.Send(If("+^~{}".Contains(Mid(s, i, 1)), "{" & Mid(s, i, 1) & "}", Mid(s, i, 1)))
+                        System.Windows.Forms.SendKeys.Send(SendKeysChar(Mid(s, i, 1)))
                     Catch ex As Exception
                         ' A character that SendKeys cannot send on its own is typed as a hyphen.
                         System.Windows.Forms.SendKeys.Send("-")

@@ -316,7 +316,7 @@ Partial Public Class BRPaymentvoucherZENNOMEX
                 neone = Replace(neone, "%", " PERCENT")
                 For i As Integer = 1 To Len(neone)
                     Try
-                        SendKeys.Send(If("+^~{}".Contains(Mid(neone, i, 1)), "{" & Mid(neone, i, 1) & "}", Mid(neone, i, 1)))
+                        SendKeys.Send(SendKeysChar(Mid(neone, i, 1)))
                     Catch ex As Exception
                         ' A character SendKeys rejects is typed as "-" so the rest of the text
                         ' still goes through.

@@ -418,7 +418,7 @@ Namespace allaNia
                     strn = Replace$(strn, "%", " PERCENT")
                     For iChar = 1 To Len(strn)
                         Try
-                            SendKeys.Send(If("+^~{}".Contains(Mid(strn, iChar, 1)), "{" & Mid(strn, iChar, 1) & "}", Mid(strn, iChar, 1)))
+                            SendKeys.Send(SendKeysChar(Mid(strn, iChar, 1)))
                         Catch ex As Exception
                             SendKeys.Send("-")
                         End Try

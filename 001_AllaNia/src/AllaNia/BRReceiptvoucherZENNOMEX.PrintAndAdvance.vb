@@ -300,7 +300,7 @@ Partial Public Class BRReceiptvoucherZENNOMEX
                 data = Replace(data, "%", " PERCENT")
                 For i As Integer = 1 To Len(data)
                     Try
-                        SendKeys.Send(If("+^~{}".Contains(Mid(data, i, 1)), "{" & Mid(data, i, 1) & "}", Mid(data, i, 1)))
+                        SendKeys.Send(SendKeysChar(Mid(data, i, 1)))
                     Catch ex As Exception
                         SendKeys.Send("-")
                     End Try

@@ -77,7 +77,7 @@ Partial Public Class BillEdit
                 For k As Integer = 1 To Len(value)
                     ' A character SendKeys rejects on its own throws and is typed as "-" instead.
                     Try
-                        SendKeys.Send(If("+^~{}".Contains(Mid(value, k, 1)), "{" & Mid(value, k, 1) & "}", Mid(value, k, 1)))
+                        SendKeys.Send(SendKeysChar(Mid(value, k, 1)))
                     Catch ex As Exception
                         SendKeys.Send("-")
                     End Try

@@ -48,7 +48,7 @@ Partial Public Class Billing
                 tt = Replace(tt, "%", " PERCENT")
                 For ii As Integer = 1 To Len(tt) Step 1
                     Try
-                        SendKeys.Send(If("+^~{}".Contains(Mid(tt, ii, 1)), "{" & Mid(tt, ii, 1) & "}", Mid(tt, ii, 1)))
+                        SendKeys.Send(SendKeysChar(Mid(tt, ii, 1)))
                     Catch ex As Exception
                         ' A character SendKeys will not accept on its own is typed as "-".
                         SendKeys.Send("-")

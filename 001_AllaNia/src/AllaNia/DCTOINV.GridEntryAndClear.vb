@@ -31,7 +31,7 @@ Partial Public Class DCtoInv
                     Try
                         ' A character SendKeys cannot send on its own throws, and a "-" is typed
                         ' in its place.
-                        System.Windows.Forms.SendKeys.Send(If("+^~{}".Contains(Mid(Cbm, X, 1)), "{" & Mid(Cbm, X, 1) & "}", Mid(Cbm, X, 1)))
+                        System.Windows.Forms.SendKeys.Send(SendKeysChar(Mid(Cbm, X, 1)))
                     Catch ex As Exception
                         System.Windows.Forms.SendKeys.Send("-")
                     End Try

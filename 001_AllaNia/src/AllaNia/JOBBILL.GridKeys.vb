@@ -36,7 +36,7 @@ Partial Public Class JOBBILL
                     ' Characters SendKeys cannot send throw. A dash
                     ' goes in their place so the retyped text keeps its length.
                     Try
-                        SendKeys.Send(If("+^~{}".Contains(Mid(Sstr, i, 1)), "{" & Mid(Sstr, i, 1) & "}", Mid(Sstr, i, 1)))
+                        SendKeys.Send(SendKeysChar(Mid(Sstr, i, 1)))
                     Catch ex As Exception
                         SendKeys.Send("-")
                     End Try

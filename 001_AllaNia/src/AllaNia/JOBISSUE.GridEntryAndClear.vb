@@ -41,7 +41,7 @@ Partial Public Class JOBISSUE
                 Str = Replace(Str, "%", " PERCENT")
                 For I = 1 To Len(Str)
                     Try
-                        System.Windows.Forms.SendKeys.Send(If("+^~{}".Contains(Mid(Str, I, 1)), "{" & Mid(Str, I, 1) & "}", Mid(Str, I, 1)))
+                        System.Windows.Forms.SendKeys.Send(SendKeysChar(Mid(Str, I, 1)))
                     Catch ex As Exception
                         ' A character SendKeys rejects on its own is typed as "-" so the rest of
                         ' the text still goes through.

@@ -638,7 +638,7 @@ Public Class Journalvoucher
                 sKey = Replace(sKey, "%", " PERCENT")
                 For i As Integer = 1 To Len(sKey)
                     Try
-                        SendKeys.Send(If("+^~{}".Contains(Mid(sKey, i, 1)), "{" & Mid(sKey, i, 1) & "}", Mid(sKey, i, 1)))
+                        SendKeys.Send(SendKeysChar(Mid(sKey, i, 1)))
                     Catch ex As Exception
                         ' SendKeys throws on characters it cannot send alone, and a dash is typed in
                         ' their place.

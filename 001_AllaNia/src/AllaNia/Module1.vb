@@ -1028,6 +1028,13 @@ L0:
             RnullS = Trim(CStr(RData))
         End If
     End Function
+    ''' <summary>
+    ''' The SendKeys text that types the character Ch as itself: + ^ ~ { and } go in braces.
+    ''' </summary>
+    Function SendKeysChar(ByVal Ch As String) As String
+        If "+^~{}".Contains(Ch) Then Return "{" & Ch & "}"
+        Return Ch
+    End Function
     Class ClassArabic
         Property ew As String
         Property hws As List(Of Object)

@@ -373,7 +373,7 @@ Partial Public Class Paymentvoucher
                 right = Replace(right, "%", " PERCENT")
                 For i As Integer = 1 To Len(right)
                     Try
-                        SendKeys.Send(If("+^~{}".Contains(Mid(right, i, 1)), "{" & Mid(right, i, 1) & "}", Mid(right, i, 1)))
+                        SendKeys.Send(SendKeysChar(Mid(right, i, 1)))
                     Catch ex As Exception
                         SendKeys.Send("-")
                     End Try

@@ -197,7 +197,7 @@ Partial Public Class Purchase
                 Dim i As Integer
                 For i = 1 To Len([cstr])
                     Try
-                        SendKeys.Send(If("+^~{}".Contains(Mid([cstr], i, 1)), "{" & Mid([cstr], i, 1) & "}", Mid([cstr], i, 1)))
+                        SendKeys.Send(SendKeysChar(Mid([cstr], i, 1)))
                     Catch ex As Exception
                         ' Any character SendKeys rejects is typed as a minus.
                         SendKeys.Send("-")    'Send Minus

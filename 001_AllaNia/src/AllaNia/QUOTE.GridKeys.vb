@@ -33,7 +33,7 @@ Partial Public Class QUOTE
                 [cStr] = Replace([cStr], "%", " PERCENT")
                 For j = 1 To Len([cStr])
                     Try
-                        SendKeys.Send(If("+^~{}".Contains(Mid([cStr], j, 1)), "{" & Mid([cStr], j, 1) & "}", Mid([cStr], j, 1)))
+                        SendKeys.Send(SendKeysChar(Mid([cStr], j, 1)))
                     Catch ex As Exception
                         SendKeys.Send("-")
                     End Try

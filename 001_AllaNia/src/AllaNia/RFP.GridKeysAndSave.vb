@@ -39,7 +39,7 @@ Partial Public Class RFP
                     ' Characters SendKeys cannot send on their own throw, and a "-" is sent in
                     ' their place so the replayed text keeps its length.
                     Try
-                        SendKeys.Send(If("+^~{}".Contains(Mid(II, I, 1)), "{" & Mid(II, I, 1) & "}", Mid(II, I, 1)))
+                        SendKeys.Send(SendKeysChar(Mid(II, I, 1)))
                     Catch ex As Exception
                         SendKeys.Send("-")
                     End Try
