@@ -170,7 +170,7 @@ Public Class ClassBrmasFn
             ds = Srv.fvGetBrmas(m_Constring, Brcod)
 
             ' A missing table or column throws and is caught below. The copy then stops part-way,
-            ' leaving earlier fields set and BrExists unchanged.
+            ' leaving earlier fields set and BrExists False.
             If ds.Tables(0).Rows.Count > 0 Then
                 ' Only the first row is read when several match.
                 Brdata.Brad1 = Trim(RnullS(ds.Tables(0).Rows(0)("br_ad1")))

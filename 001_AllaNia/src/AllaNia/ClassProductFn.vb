@@ -155,9 +155,8 @@ Public Class ClassProductFn
     End Sub
 
     ''' <summary>
-    ''' Only the first returned row is read. CPM_EXIST is set only when the call succeeds. After an
-    ''' exception it keeps its earlier value, and fields copied before the failing column stay
-    ''' filled.
+    ''' Only the first returned row is read. After an exception CPM_EXIST is False, and fields
+    ''' copied before the failing column stay filled.
     ''' </summary>
     Public Sub GetProMas(ByRef Cucod As String, ByVal proddata As ClassProduct)
         Dim DS As New DataSet
@@ -232,6 +231,7 @@ Public Class ClassProductFn
                 proddata.CPM_EXIST = False
             End If
         Catch ex As Exception
+            proddata.CPM_EXIST = False
             MessageBox.Show(ex.Message & Environment.NewLine)
         End Try
 
@@ -308,6 +308,7 @@ Public Class ClassProductFn
                 proddata.CPM_EXIST = False
             End If
         Catch ex As Exception
+            proddata.CPM_EXIST = False
             MessageBox.Show(ex.Message & Environment.NewLine)
         End Try
 

@@ -31,7 +31,6 @@ Partial Public Class Purchase
         'check for pack qty and mrp rate from product master
         dbo = New DataTable
         Dbo = New DataTable
-        ProData.CPM_EXIST = False
         ' Column 1 of the current row holds the product code used for the product master lookup.
         ProDataFn.GetProMas(Trim(RnullS(KtFlex1.TextMatrix(KtFlex1.Row, 1))), ProData)
         If ProData.CPM_EXIST Then

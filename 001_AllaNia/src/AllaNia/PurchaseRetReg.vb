@@ -351,7 +351,6 @@ nxt:
     ''' </summary>
     Private Sub txtBc_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles txtBc.Validating
         On Error Resume Next
-        Brdata.BrExists = False
         BrdataFn.GetBrmas(Trim(txtBc.Text), Brdata, DbService1)
         If Brdata.BrExists = False Then
             e.Cancel = True

@@ -7,7 +7,6 @@ Partial Public Class PurchaseReturn
         Dim Proview As DataTable = New DataTable
         Proview = New DataTable
         Searchshown = True
-        ProData.CPM_EXIST = False
         ProDataFn.GetProMas(Trim(RnullS(KtFlex1.get_TextMatrix(CInt(CDbl(KtFlex1.Row)), 1))), ProData)
         If ProData.CPM_EXIST = True Then
             ' An item with no alternative packs gets no picker. The line takes the base unit
