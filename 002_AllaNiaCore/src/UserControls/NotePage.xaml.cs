@@ -228,9 +228,9 @@ namespace AllaNia.Core.UserControls
                 // Columns are spaced by pitch times the square root of three so that, with the
                 // offset dot below, each dot sits at equal distance from its neighbours; at a
                 // pitch of 20 columns fall about 34.6 apart.
-                for (var x = 0.0; x < ActualWidth; x += (double)lineSpaceMultiplier * Math.Sqrt(3))
+                for (var x = 0.0; x < ActualWidth; x += lineSpaceMultiplier * Math.Sqrt(3))
                 {
-                    for (var y = 0.0; y < ActualHeight; y += (double)lineSpaceMultiplier)
+                    for (var y = 0.0; y < ActualHeight; y += lineSpaceMultiplier)
                     {
                         var ellipse = new Ellipse
                         {

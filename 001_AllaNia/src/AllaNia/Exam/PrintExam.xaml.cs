@@ -446,8 +446,8 @@ namespace AllaNia.Exam
                 if (sayfaNo == 1)
                 {
                     yFirst += 25;
-                    e.Graphics.DrawLine(pen, altXFirst, (float)(23 - _printerTopMargin + 25 + 2), altXSecond,
-                        (float)(23 - _printerTopMargin + 25 + 2));
+                    e.Graphics.DrawLine(pen, altXFirst, 23 - _printerTopMargin + 25 + 2, altXSecond,
+                        23 - _printerTopMargin + 25 + 2);
                 }
                 else
                 {
@@ -460,7 +460,7 @@ namespace AllaNia.Exam
                 var totalNumberOfPages = _totalPrintedPage;
                 // The footer total counts the answer-key page when it will be printed.
                 if (_printAnswerKey) totalNumberOfPages++;
-                var pageOrder = new RectangleF(altXFirst + 2, (float)(278 - _printerTopMargin + 2),
+                var pageOrder = new RectangleF(altXFirst + 2, 278 - _printerTopMargin + 2,
                     32, 10);
                 e.Graphics.DrawString($@"Sayfa {sayfaNo}/{totalNumberOfPages}", new Font("Minion Pro", 10),
                     Brushes.Gray,
@@ -471,7 +471,7 @@ namespace AllaNia.Exam
                 // its place.
                 if (sayfaNo != 1)
                 {
-                    var kalanBilgiler = new RectangleF(altXFirst, (float)(23 - _printerTopMargin - 11), altXSecond - altXFirst, 10);
+                    var kalanBilgiler = new RectangleF(altXFirst, 23 - _printerTopMargin - 11, altXSecond - altXFirst, 10);
                     e.Graphics.DrawString(_headerSetting, new Font("arial tur", 9),
                         Brushes.Black, kalanBilgiler,
                         new StringFormat
@@ -624,7 +624,7 @@ namespace AllaNia.Exam
                 };
                 e.Graphics.DrawString(cevaplar.ToString(), font, brush, cevaplarBolge, stringFormat);
 
-                var pageOrder = new RectangleF(xFirst, (float)(278 - _printerTopMargin + 2), 32, 10);
+                var pageOrder = new RectangleF(xFirst, 278 - _printerTopMargin + 2, 32, 10);
                 // The answer key is always the last page, so its number equals the total.
                 e.Graphics.DrawString($@"Sayfa {_totalPrintedPage + 1}/{_totalPrintedPage + 1}", new Font("Minion Pro", 10),
                     Brushes.Gray,

@@ -211,8 +211,8 @@ namespace AllaNia.UserControls
                 if (this._firstImageLoaded == false)
                     return;
 
-                this.imgFirstImage.Width = (double) this._firstImageWidth*coef;
-                this.imgFirstImage.Height = (double) this._firstImageHeight*coef;
+                this.imgFirstImage.Width = this._firstImageWidth*coef;
+                this.imgFirstImage.Height = this._firstImageHeight*coef;
                 Canvas.SetLeft(this.imgFirstImage, (this.grdOuter.ActualWidth - this.imgFirstImage.Width)/2);
                 Canvas.SetTop(this.imgFirstImage, (this.grdOuter.ActualHeight - this.imgFirstImage.Height)/2);
             }
@@ -223,8 +223,8 @@ namespace AllaNia.UserControls
             if (this._secondImageLoaded == false)
                 return;
 
-            this.imgSecondImage.Width = (double) this._secondImageWidth*coef;
-            this.imgSecondImage.Height = (double) this._secondImageHeight*coef;
+            this.imgSecondImage.Width = this._secondImageWidth*coef;
+            this.imgSecondImage.Height = this._secondImageHeight*coef;
             Canvas.SetLeft(this.imgSecondImage, (this.grdOuter.ActualWidth - this.imgSecondImage.Width)/2);
             Canvas.SetTop(this.imgSecondImage, (this.grdOuter.ActualHeight - this.imgSecondImage.Height)/2);
         }
