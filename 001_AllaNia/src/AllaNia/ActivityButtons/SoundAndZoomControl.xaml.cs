@@ -131,13 +131,12 @@ namespace AllaNia.ActivityButtons
             var rm = new ResourceManager(CommonService.Resources.ActivitiesImagesResource, System.Reflection.Assembly.GetExecutingAssembly());
             // The resource key is ImagePath plus ".png", stored as raw bytes in the activities
             // image resource.
-            var obj = rm.GetObject(ActivityDetail.ImagePath + ".png");
-            if (!(obj is byte[] imgbytes))
+            var resource = rm.GetObject(ActivityDetail.ImagePath + ".png");
+            if (!(resource is byte[] imgbytes))
             {
                 return null;
             }
-            var IB = new ImageBrush { ImageSource = ToImage(imgbytes) };
-            return IB;
+            return new ImageBrush { ImageSource = ToImage(imgbytes) };
         }
         public BitmapImage ToImage(byte[] array)
         {

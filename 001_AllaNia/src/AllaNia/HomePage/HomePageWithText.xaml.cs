@@ -447,11 +447,11 @@ namespace AllaNia.HomePage
                     CommonService.ShowError("Not Found", "Hata", "", MessageBoxButton.OK, MessageBoxImage.Exclamation);
                 }
                 grdSubSpecial.Children?.Clear();
-                var vp = new SoundPlayer(path, true);
-                vp.SoundPlayerClosedEventHandler += activity_ClosedEventHandler;
-                vp.Width = grdSubSpecial.ActualWidth;
-                vp.Height = grdSubSpecial.ActualHeight;
-                grdSubSpecial.Children.Add(vp);
+                var soundPlayer = new SoundPlayer(path, true);
+                soundPlayer.SoundPlayerClosedEventHandler += activity_ClosedEventHandler;
+                soundPlayer.Width = grdSubSpecial.ActualWidth;
+                soundPlayer.Height = grdSubSpecial.ActualHeight;
+                grdSubSpecial.Children.Add(soundPlayer);
             }
         }
 
@@ -515,13 +515,13 @@ namespace AllaNia.HomePage
             {
                 // Unlike animations and songs, the overlay is not cleared here, so the card is
                 // added on top of any existing children.
-                var vp = new FlashCard(unit.ContentPath,false, flashCardList)
+                var flashCard = new FlashCard(unit.ContentPath,false, flashCardList)
                 {
                     Width = grdSubSpecial.ActualWidth,
                     Height = grdSubSpecial.ActualHeight
                 };
-                vp.FlashCardClosedEventHandler += activity_ClosedEventHandler;
-                grdSubSpecial.Children.Add(vp);
+                flashCard.FlashCardClosedEventHandler += activity_ClosedEventHandler;
+                grdSubSpecial.Children.Add(flashCard);
             }
         }
 

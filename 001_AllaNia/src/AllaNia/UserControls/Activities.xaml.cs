@@ -841,17 +841,17 @@ namespace AllaNia.UserControls
 
         public object InvokeMethod(string methodName, object[] parametersArray= null)
         {
-            var pinfo = _activitySrcType.GetMethod(methodName);
-            if (pinfo != null)
+            var methodInfo = _activitySrcType.GetMethod(methodName);
+            if (methodInfo != null)
             {
-                var methodParams = pinfo.GetParameters();
+                var methodParams = methodInfo.GetParameters();
                 // Each call creates a new instance of the page type, not the page shown on screen.
                 // Calling this before a custom activity has opened leaves _activitySrcType null,
                 // which throws.
-                var obj = Activator.CreateInstance(_activitySrcType);
+                var instance = Activator.CreateInstance(_activitySrcType);
                 if (methodParams.Length == 0)
-                    return pinfo.Invoke(obj, null);
-                return pinfo.Invoke(obj, parametersArray);
+                    return methodInfo.Invoke(instance, null);
+                return methodInfo.Invoke(instance, parametersArray);
             }
 
             return null;

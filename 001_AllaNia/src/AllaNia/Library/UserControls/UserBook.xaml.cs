@@ -217,9 +217,9 @@ namespace AllaNia.Library.UserControls
                             Directory.CreateDirectory(Path.GetDirectoryName(fullZipToPath)); // klasor entryde yoksa yarat
                         else
                         {
-                            var directory1 = Path.GetDirectoryName(fullZipToPath);
-                            if (!Directory.Exists(directory1) && directory1 != null)
-                                Directory.CreateDirectory(directory1);
+                            var directory = Path.GetDirectoryName(fullZipToPath);
+                            if (!Directory.Exists(directory) && directory != null)
+                                Directory.CreateDirectory(directory);
 
                             entry.ExtractToFile(fullZipToPath, true);
                         }
@@ -381,10 +381,10 @@ namespace AllaNia.Library.UserControls
             if (!File.Exists(DocumentInfo.CoverTempFileName))
                 return;
 
-            var bytes1 = File.ReadAllBytes(DocumentInfo.CoverTempFileName);
-            File.WriteAllBytes(DocumentInfo.CoverTempFileName, bytes1);
+            var coverBytes = File.ReadAllBytes(DocumentInfo.CoverTempFileName);
+            File.WriteAllBytes(DocumentInfo.CoverTempFileName, coverBytes);
 
-            using (var ms = new MemoryStream(bytes1))
+            using (var ms = new MemoryStream(coverBytes))
             {
                 var decoder = BitmapFrame.Create(ms, BitmapCreateOptions.None, BitmapCacheOption.OnLoad);
                 imgCover.Source = new TransformedBitmap(decoder, new ScaleTransform(
