@@ -142,7 +142,7 @@ namespace AllaNia.HomePage
                     ? Visibility.Visible
                     : Visibility.Collapsed;
                 // The pager is shown only when there is more than one page of six items.
-                pnlPager.Visibility = _allContents.Count > 6 ? Visibility.Visible : Visibility.Collapsed;
+                pnlPager.Visibility = _allContents.Count > ContentListCount ? Visibility.Visible : Visibility.Collapsed;
             }
             catch (Exception ex)
             {

@@ -58,8 +58,8 @@ namespace AllaNia.UserControls
 
             LoadContents();
 
-            _partCount = _allContents.Count / 10;
-            if (_partCount * 10 < _allContents.Count) _partCount++;
+            _partCount = _allContents.Count / ContentListCount;
+            if (_partCount * ContentListCount < _allContents.Count) _partCount++;
             scrllPage.Maximum = _partCount - 1;
             _filteredContents = _allContents;
             ShowPart(0);
@@ -74,8 +74,8 @@ namespace AllaNia.UserControls
         {
             ClearContents();
             _partNow = partNo;
-            var startId = partNo * 10;
-            var endId = startId + (10 - 1);
+            var startId = partNo * ContentListCount;
+            var endId = startId + (ContentListCount - 1);
             if (endId > _filteredContents.Count - 1)
                 endId = _filteredContents.Count - 1;
             for (var i = startId; i <= endId; i++)
@@ -135,8 +135,8 @@ namespace AllaNia.UserControls
         {
             var filter = ((SearchBox) sender).SearchText;
             _filteredContents = _allContents.Where(c => c.PageText.ToLowerInvariant().Contains(filter.ToLowerInvariant())).ToList();
-            _partCount = _filteredContents.Count / 10;
-            if (_partCount * 10 < _filteredContents.Count) _partCount++;
+            _partCount = _filteredContents.Count / ContentListCount;
+            if (_partCount * ContentListCount < _filteredContents.Count) _partCount++;
             scrllPage.Maximum = _partCount - 1;
             scrllPage.Value = 0;
             ShowPart(0);
