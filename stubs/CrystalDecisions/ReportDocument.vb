@@ -167,9 +167,9 @@ Namespace CrystalDecisions.CrystalReports.Engine
             Next
             For Each s As ReportDocument In m_Subreports.Items
                 lines.Add(New ReportLine("", ReportLineKind.Text))
-                Dim sub1 As List(Of ReportLine) = s.Render()
-                sub1(0) = New ReportLine(sub1(0).Text, ReportLineKind.Heading)
-                lines.AddRange(sub1)
+                Dim subLines As List(Of ReportLine) = s.Render()
+                subLines(0) = New ReportLine(subLines(0).Text, ReportLineKind.Heading)
+                lines.AddRange(subLines)
             Next
             Return lines
         End Function

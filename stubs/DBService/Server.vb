@@ -93,20 +93,20 @@ Module Program
         Dim Doc As New XmlDocument
         Doc.PreserveWhitespace = True
         Doc.LoadXml(Body)
-        Dim Call1 As XmlElement = Nothing
+        Dim MethodCall As XmlElement = Nothing
         For Each N As XmlNode In Doc.DocumentElement.ChildNodes
             If TypeOf N Is XmlElement AndAlso N.LocalName = "Body" Then
                 For Each C As XmlNode In N.ChildNodes
                     If TypeOf C Is XmlElement Then
-                        Call1 = C
+                        MethodCall = C
                         Exit For
                     End If
                 Next
             End If
         Next
-        If Call1 Is Nothing Then Throw New ArgumentException("The SOAP body holds no method call")
+        If MethodCall Is Nothing Then Throw New ArgumentException("The SOAP body holds no method call")
 
-        Dim Name As String = Call1.LocalName
+        Dim Name As String = MethodCall.LocalName
         Dim Mi As MethodInfo = GetType(DBService).GetMethod(Name, BindingFlags.Public Or BindingFlags.Instance)
         If Mi Is Nothing Then
             Mi = GetType(DBService).GetMethod(Name, BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.IgnoreCase)
@@ -118,7 +118,7 @@ Module Program
         For i As Integer = 0 To Pars.Length - 1
             Dim T As Type = Pars(i).ParameterType
             If T.IsByRef Then T = T.GetElementType()
-            Dim El As XmlElement = FindChild(Call1, Pars(i).Name)
+            Dim El As XmlElement = FindChild(MethodCall, Pars(i).Name)
             If El Is Nothing Then
                 Args(i) = If(T.IsValueType, Activator.CreateInstance(T), Nothing)
             Else

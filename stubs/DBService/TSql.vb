@@ -140,10 +140,10 @@ Public Module TSql
     ''' <summary>STR(x[, length[, decimals]]): the number right-aligned in a text of that length.</summary>
     Private Function StrCall(ByVal Args As List(Of String)) As String
         If Args.Count < 1 OrElse Args.Count > 3 Then Return Nothing
-        Dim Len1 As Integer = If(Args.Count >= 2, CInt(Val(Args(1))), 10)
+        Dim Length As Integer = If(Args.Count >= 2, CInt(Val(Args(1))), 10)
         Dim Dec As Integer = If(Args.Count >= 3, CInt(Val(Args(2))), 0)
         Dim Fmt As String = "FM" & New String("9"c, 17) & "0" & If(Dec > 0, "." & New String("0"c, Dec), "")
-        Return "lpad(to_char(round(cast(" & Args(0) & " as numeric), " & Dec & "), '" & Fmt & "'), " & Len1 & ")"
+        Return "lpad(to_char(round(cast(" & Args(0) & " as numeric), " & Dec & "), '" & Fmt & "'), " & Length & ")"
     End Function
 End Module
 End Namespace
