@@ -1,3 +1,3 @@
 -- Stand-in for the DBService web service's per-year inventory catalog (ALLANIAINV, m_InvConstring).
--- The inventory screens' tables go here, as their web methods come in.
+-- The inventory screens' tables are in inventory.<module>.sql, which start.sh loads after this file.
 create extension if not exists citext;
