@@ -3,7 +3,7 @@ Imports allaNia
 ''' <summary>Figures as the screens give them: Billing's tax and a member's discount from one
 ''' bill to the next, a cancelled bill in the Sales Register, POS cash bills in Rep Wise, a sales return's
 ''' GST, a GRN cancel in the stock ledger and the points a member's bill earns. Codes start with F54.</summary>
-Public Class FigureTests2
+Public Class BillingAndLoyaltyFigureTests
     ''' <summary>Product code at rate with tax % in group F54G, qty in stock at HO (none when 0), sold to F54SALES.</summary>
     Private Shared Sub Product(code As String, rate As Double, tax As Double, qty As Double)
         Account("F54SALES", "F54 SALES ACCOUNT", "SA")
