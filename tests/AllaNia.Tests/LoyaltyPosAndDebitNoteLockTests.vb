@@ -2,7 +2,7 @@ Imports allaNia
 
 ''' <summary>Screens that ended the program or showed nothing, each run as a user does it.
 ''' Codes start with X58.</summary>
-Public Class ScreenLockTests2
+Public Class LoyaltyPosAndDebitNoteLockTests
     <Fact>
     Public Sub A_loyalty_types_line_typed_after_a_header_click_is_tabbed_out_of_and_saved()
         Ui.Run(Sub()
