@@ -4,7 +4,7 @@ Imports allaNia
 Public Class BillingFaultTests
     ''' <summary>Product code at rate with qty in stock at HO and unit un, sold to the sales account SALES.</summary>
     Private Shared Sub Product(code As String, rate As Double, qty As Double, un As Double)
-        T2.Account("SALES", "SALES ACCOUNT", "SA")
+        Steps.Account("SALES", "SALES ACCOUNT", "SA")
         Dim Srv As New DBService.DBService With {.Url = m_URL}
         For Each s In {"insert into promas (pm_cod, pm_nm, pm_un, pm_srt, pm_mrp, pm_saaccod) select '" & code & "', 'ITEM " & code & "', " & un & ", " & rate & ", " & rate & ", 'SALES' where not exists (select 1 from promas where pm_cod = '" & code & "')",
                        "insert into stomas (st_cod, st_pmid, st_brcod, st_qty, st_nrt, st_srt, st_mrp) select '" & code & "', pm_id, 'HO', " & qty & ", " & rate / 2 & ", " & rate & ", " & rate & " from promas where pm_cod = '" & code & "' and not exists (select 1 from stomas where st_cod = '" & code & "')"}
@@ -40,7 +40,7 @@ Public Class BillingFaultTests
     <Fact>
     Public Sub Billing_keeps_its_lines_when_the_data_loader_is_closed_without_loading()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    Product("H1B1", 10, 50, 1)
                    m.BillingToolStripMenuItem.PerformClick()
                    Dim b = m.MdiChildren.OfType(Of Billing)().Last()
@@ -59,7 +59,7 @@ Public Class BillingFaultTests
     <Fact>
     Public Sub A_POS_line_of_a_product_whose_unit_is_0_is_billed_at_its_rate()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    Product("H1B2", 20, 40, 0)
                    Dim c As New CounterOpen()
                    c.Show()

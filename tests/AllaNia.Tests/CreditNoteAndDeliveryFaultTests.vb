@@ -25,7 +25,7 @@ Public Class CreditNoteAndDeliveryFaultTests
     <Fact>
     Public Sub A_delivery_note_without_a_salesman_is_taken_into_a_return()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    Dim no = DcNote("H5DN", 12, 3, "")
                    Dim f = Screens.OpenFrom(Of DCReturn)(m.DCReturnToolStripMenuItem)
                    Assert.False(TypeIn(f.TxtCrCode, "C001"))
@@ -49,7 +49,7 @@ Public Class CreditNoteAndDeliveryFaultTests
     <Fact>
     Public Sub Customer_wise_sales_shown_again_keeps_the_lines_of_the_open_bill()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    Dim day As New Date(2026, 10, 8)
                    If Screens.Scalar("select count(*) from salhead where sh_no = 'H5CS1'") = "0" Then
                        Sql("insert into salhead (sh_no, sh_dt, sh_brcod, sh_cucod, sh_name, sh_rc, sh_typ, sh_amt, sh_disamt, sh_tax, sh_cess, sh_coi) values ('H5CS1', '2026-10-08', 'HO', 'C001', 'H5 CUSTOMER', 'R01', 0, 70, 0, 0, 0, 0)")

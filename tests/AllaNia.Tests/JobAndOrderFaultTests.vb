@@ -18,7 +18,7 @@ Public Class JobAndOrderFaultTests
     <Fact>
     Public Sub Tax_inclusive_rates_are_taken_net_of_their_tax_percent_in_job_billing_and_job_issue()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    Product("H7INC", 110, 10, 11)
                    Dim incl = m_Incl
                    ' The company's rates include tax.
@@ -28,15 +28,15 @@ Public Class JobAndOrderFaultTests
                        Dim b = m.MdiChildren.OfType(Of JOBBILL)().Last()
                        b.TxtRc.Text = "R01"
                        b.TxtCrCode.Text = "C001"
-                       T2.Cell(b.KtFlex1, 1, 1, "H7INC")
-                       T2.Cell(b.KtFlex1, 1, 3, "1")
+                       Steps.Cell(b.KtFlex1, 1, 1, "H7INC")
+                       Steps.Cell(b.KtFlex1, 1, 3, "1")
                        ' 110 with 10% tax in it is 100 before tax.
                        Assert.Equal(100.0, Val(b.KtFlex1.get_TextMatrix(1, 10)))
                        CloseAll()
                        m.JobIssueToolStripMenuItem.PerformClick()
                        Dim f = m.MdiChildren.OfType(Of JOBISSUE)().Last()
-                       T2.Cell(f.KtFlex1, 1, 1, "H7INC")
-                       T2.Cell(f.KtFlex1, 1, 3, "3")
+                       Steps.Cell(f.KtFlex1, 1, 1, "H7INC")
+                       Steps.Cell(f.KtFlex1, 1, 3, "3")
                        ' The material costs 11 with its 10% tax, 10 before tax.
                        Assert.Equal(30.0, Val(f.Lbltot.Text))
                        CloseAll()
@@ -49,7 +49,7 @@ Public Class JobAndOrderFaultTests
     <Fact>
     Public Sub A_job_issue_whose_save_is_refused_stays_on_the_screen()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    Product("H7NAIL", 20, 0, 5)
                    Exec("insert into jobmas (jm_no, jm_dt, jm_accod, jm_acid, jm_rmcod, jm_lpodt, jm_des, jm_qty, jm_rate, jm_brcod, jm_brid, jm_usr) " &
                         "select 'H7-J1', now(), 'C001', ac_id, 'R01', now(), 'SHELF', 1, 100, 'HO', br_id, 'ADMIN' from acmas, brmas where ac_cod = 'C001' and br_cod = 'HO' " &
@@ -58,10 +58,10 @@ Public Class JobAndOrderFaultTests
                    Dim f = m.MdiChildren.OfType(Of JOBISSUE)().Last()
                    Assert.False(TypeIn(f.TxtJob, "H7-J1"))
                    ' Two lines of 8 each pass the 10 in stock, together they don't.
-                   T2.Cell(f.KtFlex1, 1, 1, "H7NAIL")
-                   T2.Cell(f.KtFlex1, 1, 3, "8")
-                   T2.Cell(f.KtFlex1, 2, 1, "H7NAIL")
-                   T2.Cell(f.KtFlex1, 2, 3, "8")
+                   Steps.Cell(f.KtFlex1, 1, 1, "H7NAIL")
+                   Steps.Cell(f.KtFlex1, 1, 3, "8")
+                   Steps.Cell(f.KtFlex1, 2, 1, "H7NAIL")
+                   Steps.Cell(f.KtFlex1, 2, 3, "8")
                    f.ChkPrint.Checked = False
                    Dim viewers = Application.OpenForms.OfType(Of Rpt_Viewer)().Count()
                    f.BtnPrint.PerformClick()
@@ -76,20 +76,20 @@ Public Class JobAndOrderFaultTests
     <Fact>
     Public Sub Job_billing_checks_the_paying_accounts_credit_limit_against_its_own_balance()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    Product("H7CARD", 110, 0, 50)
                    ' A credit account that already owes 5000 against a limit of 1000.
-                   T2.Account("H7SD", "H7 CREDIT PARTY", "SD")
+                   Steps.Account("H7SD", "H7 CREDIT PARTY", "SD")
                    Exec("update acaddress set ad_crllimit = 1000 where ad_acid = (select ac_id from acmas where ac_cod = 'H7SD')")
-                   If Val(Q("select count(*) from ledger where le_cod = 'H7SD'").Rows(0)(0)) = 0 Then T2.PostJv(New Date(2026, 12, 1), "H7 DEBT", "H7SD", "5000", "0", "CASH", "0", "5000")
+                   If Val(Q("select count(*) from ledger where le_cod = 'H7SD'").Rows(0)(0)) = 0 Then Steps.PostJv(New Date(2026, 12, 1), "H7 DEBT", "H7SD", "5000", "0", "CASH", "0", "5000")
                    ' A cashier branch takes the payment in the payment panel.
                    Exec("update brmas set br_cashier = 1 where br_cod = 'HO'")
                    Try
                        m.JobBillingToolStripMenuItem.PerformClick()
                        Dim b = m.MdiChildren.OfType(Of JOBBILL)().Last()
                        b.TxtRc.Text = "R01"
-                       T2.Cell(b.KtFlex1, 1, 1, "H7CARD")
-                       T2.Cell(b.KtFlex1, 1, 3, "2")
+                       Steps.Cell(b.KtFlex1, 1, 1, "H7CARD")
+                       Steps.Cell(b.KtFlex1, 1, 3, "2")
                        b.BtnPrint.PerformClick()
                        Assert.True(b.AltCash.Visible)
                        Assert.True(TypeIn(b.TxtSod, "H7SD"))

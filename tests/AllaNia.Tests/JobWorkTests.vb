@@ -40,7 +40,7 @@ Public Class JobWorkTests
     <Fact>
     Public Sub A_job_bill_bills_the_ticked_issued_job_and_prints_it()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    Dim id = IssuedJob("JW2-B1")
                    Dim dcqty = CDbl(Q("select sum(st_dcqty) from stomas where st_cod = 'JW2MAT'").Rows(0)(0))
                    m.JobBillingToolStripMenuItem.PerformClick()
@@ -102,16 +102,16 @@ Public Class JobWorkTests
     <Fact>
     Public Sub Job_inward_shows_the_product_typed_into_its_grid_and_totals_the_line()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    Product("JW2SILV", "PARTY SILVER", 0)
                    Exec("update promas set pm_inv = 3, pm_prt = 25 where pm_cod = 'JW2SILV'")
                    m.JobInwardToolStripMenuItem.PerformClick()
                    Dim f = m.MdiChildren.OfType(Of JOBINWARD)().Last()
                    f.txtSupCode.Text = "C001"
                    f.txtBillNo.Text = "JW2-IN"
-                   T2.Cell(f.KtFlex1, 1, 1, "JW2SILV")
+                   Steps.Cell(f.KtFlex1, 1, 1, "JW2SILV")
                    Assert.Equal("PARTY SILVER", f.KtFlex1.get_TextMatrix(1, 2))
-                   T2.Cell(f.KtFlex1, 1, 3, "4")
+                   Steps.Cell(f.KtFlex1, 1, 3, "4")
                    Assert.Equal("100.00", f.LblTot.Text.Trim())
                    CloseAll()
                End Sub)
@@ -120,14 +120,14 @@ Public Class JobWorkTests
     <Fact>
     Public Sub Job_issue_shows_the_product_typed_into_its_grid_and_totals_the_line()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    Product("JW2NAIL", "IRON NAIL", 20, 10)
                    m.JobIssueToolStripMenuItem.PerformClick()
                    Dim f = m.MdiChildren.OfType(Of JOBISSUE)().Last()
                    f.TxtCrCode.Text = "C001"
-                   T2.Cell(f.KtFlex1, 1, 1, "JW2NAIL")
+                   Steps.Cell(f.KtFlex1, 1, 1, "JW2NAIL")
                    Assert.StartsWith("IRON NAIL", f.KtFlex1.get_TextMatrix(1, 2))
-                   T2.Cell(f.KtFlex1, 1, 3, "3")
+                   Steps.Cell(f.KtFlex1, 1, 3, "3")
                    ' The job is charged the material at its stock's cost (5).
                    Assert.Equal(15.0, Val(f.LblNet.Text))
                    CloseAll()
@@ -137,14 +137,14 @@ Public Class JobWorkTests
     <Fact>
     Public Sub Rental_issue_and_return_show_the_product_typed_into_their_grids_and_total_the_line()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    Van("JW2CHAIR", 6)
                    m.RentalIssueToolStripMenuItem.PerformClick()
                    Dim f = m.MdiChildren.OfType(Of RentIssue)().Last()
-                   T2.Cell(f.KtFlex1, 1, 1, "JW2CHAIR")
+                   Steps.Cell(f.KtFlex1, 1, 1, "JW2CHAIR")
                    Assert.Equal("SOAP JW2CHAIR", f.KtFlex1.get_TextMatrix(1, 2))
-                   T2.Cell(f.KtFlex1, 1, 3, "2")
-                   T2.Cell(f.KtFlex1, 1, 5, "500")
+                   Steps.Cell(f.KtFlex1, 1, 3, "2")
+                   Steps.Cell(f.KtFlex1, 1, 5, "500")
                    Assert.Equal(1000.0, Val(f.Lbltot.Text))
                    ' F8 on the line lists its stock and keeps its pack text in the grid's SPACK column.
                    f.KtFlex1.Row = 1
@@ -154,10 +154,10 @@ Public Class JobWorkTests
                    CloseAll()
                    m.RentalReturnToolStripMenuItem.PerformClick()
                    Dim r = m.MdiChildren.OfType(Of RentReturn)().Last()
-                   T2.Cell(r.KtFlex1, 1, 1, "JW2CHAIR")
+                   Steps.Cell(r.KtFlex1, 1, 1, "JW2CHAIR")
                    Assert.Equal("SOAP JW2CHAIR", r.KtFlex1.get_TextMatrix(1, 2))
-                   T2.Cell(r.KtFlex1, 1, 3, "2")
-                   T2.Cell(r.KtFlex1, 1, 5, "300")
+                   Steps.Cell(r.KtFlex1, 1, 3, "2")
+                   Steps.Cell(r.KtFlex1, 1, 5, "300")
                    Assert.Equal(600.0, Val(r.Lbltot.Text))
                    CloseAll()
                End Sub)
@@ -166,15 +166,15 @@ Public Class JobWorkTests
     <Fact>
     Public Sub Job_bill_shows_the_product_typed_into_its_grid_and_totals_the_line()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    Product("JW2PAINT", "WALL PAINT", 30, 10)
                    m.JobBillingToolStripMenuItem.PerformClick()
                    Dim b = m.MdiChildren.OfType(Of JOBBILL)().Last()
                    b.TxtRc.Text = "R01"
                    b.TxtCrCode.Text = "C001"
-                   T2.Cell(b.KtFlex1, 1, 1, "JW2PAINT")
+                   Steps.Cell(b.KtFlex1, 1, 1, "JW2PAINT")
                    Assert.StartsWith("WALL PAINT", b.KtFlex1.get_TextMatrix(1, 2))
-                   T2.Cell(b.KtFlex1, 1, 3, "2")
+                   Steps.Cell(b.KtFlex1, 1, 3, "2")
                    Assert.Equal(60.0, Val(b.LblNet.Text))
                    CloseAll()
                End Sub)
@@ -183,7 +183,7 @@ Public Class JobWorkTests
     <Fact>
     Public Sub Job_outward_gives_back_the_job_stock_picked_in_its_stock_grid()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    Product("JW2GOLD", "PARTY GOLD", 0)
                    Dim stid = JobInward("JW2GOLD", 10)
                    m.JobOutwardToolStripMenuItem.PerformClick()
@@ -191,9 +191,9 @@ Public Class JobWorkTests
                    Assert.False(TypeIn(f.txtSupCode, "C001"))
                    f.KtFlex1.Focus()
                    Application.DoEvents()
-                   T2.Cell(f.KtFlex1, 1, 1, "JW2GOLD")
+                   Steps.Cell(f.KtFlex1, 1, 1, "JW2GOLD")
                    Assert.Equal("PARTY GOLD", f.KtFlex1.get_TextMatrix(1, 2))
-                   T2.Cell(f.KtFlex1, 1, 3, "4")
+                   Steps.Cell(f.KtFlex1, 1, 3, "4")
                    Dim row = f.DgStock.Rows.Cast(Of DataGridViewRow)().First(Function(r) CLng(Val(r.Cells("st_id").Value)) = stid)
                    Assert.Equal(10.0, Val(row.Cells("ST_QTY").Value))
                    ' The stock grid has the focus: Down reaches the inward's row, Enter picks it.
@@ -211,8 +211,8 @@ Public Class JobWorkTests
                    Assert.Equal(-4.0, CDbl(Q("select sum(st_qty) from jobstomas where st_typ = 'JO' and st_cod = 'JW2GOLD'").Rows(0)(0)))
                    ' The next outward's stock grid shows what is left of that inward.
                    Assert.False(TypeIn(f.txtSupCode, "C001"))
-                   T2.Cell(f.KtFlex1, 1, 1, "JW2GOLD")
-                   T2.Cell(f.KtFlex1, 1, 3, "1")
+                   Steps.Cell(f.KtFlex1, 1, 1, "JW2GOLD")
+                   Steps.Cell(f.KtFlex1, 1, 3, "1")
                    Assert.Equal(6.0, Val(f.DgStock.Rows.Cast(Of DataGridViewRow)().First(Function(r) CLng(Val(r.Cells("st_id").Value)) = stid).Cells("ST_QTY").Value))
                    CloseAll()
                End Sub)
@@ -221,7 +221,7 @@ Public Class JobWorkTests
     <Fact>
     Public Sub Production_makes_the_lines_out_of_the_from_product_picked_in_its_stock_grid()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    Product("JW2BAR", "PARTY BAR", 0)
                    Product("JW2RING", "RING", 0)
                    Exec("update promas set pm_inv = 3 where pm_cod in ('JW2BAR', 'JW2RING')")
@@ -232,11 +232,11 @@ Public Class JobWorkTests
                    Assert.False(TypeIn(f.TxtFromCode, "JW2BAR"))
                    f.KtFlex1.Focus()
                    Application.DoEvents()
-                   T2.Cell(f.KtFlex1, 1, 1, "JW2RING")
+                   Steps.Cell(f.KtFlex1, 1, 1, "JW2RING")
                    Assert.Equal("RING", f.KtFlex1.get_TextMatrix(1, 2))
-                   T2.Cell(f.KtFlex1, 1, 8, "1")
+                   Steps.Cell(f.KtFlex1, 1, 8, "1")
                    ' The quantity opens the stock grid on the party's bar.
-                   T2.Cell(f.KtFlex1, 1, 3, "5")
+                   Steps.Cell(f.KtFlex1, 1, 3, "5")
                    Assert.Equal(5.0, Val(f.LblQty.Text))
                    Dim row = f.DgStock.Rows.Cast(Of DataGridViewRow)().First(Function(r) CLng(Val(r.Cells("ST_ID").Value)) = stid)
                    ' The stock grid has the focus: Down reaches the inward's row, Enter picks it.
@@ -259,7 +259,7 @@ Public Class JobWorkTests
     <Fact>
     Public Sub Production_without_a_from_code_is_not_saved()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    m.ProductionToolStripMenuItem.PerformClick()
                    Dim f = m.MdiChildren.OfType(Of JOBCONVERSION)().Last()
                    Dim vn = f.txtVouNo.Text
@@ -285,7 +285,7 @@ Public Class JobWorkTests
     <Fact>
     Public Sub Location_issue_moves_the_stock_to_the_location()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    Van("JW2SOAP", 30)
                    m.LocationIssueToolStripMenuItem.PerformClick()
                    Dim f = m.MdiChildren.OfType(Of Locissue)().Last()
@@ -311,7 +311,7 @@ Public Class JobWorkTests
     <Fact>
     Public Sub Location_issue_without_a_location_is_not_saved()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    m.LocationIssueToolStripMenuItem.PerformClick()
                    Dim f = m.MdiChildren.OfType(Of Locissue)().Last()
                    Dim vn = Val(f.TxtVno.Text)
@@ -326,7 +326,7 @@ Public Class JobWorkTests
     <Fact>
     Public Sub Location_return_shows_what_the_location_holds_and_takes_it_back()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    Van("JW2TEA", 20)
                    Dim t As New DataTable("Table")
                    For Each c In {"LD_SNO", "LD_PMCOD", "LD_PMID", "LD_QTY"}
@@ -362,7 +362,7 @@ Public Class JobWorkTests
     <Fact>
     Public Sub A_rental_issue_copy_prints_the_rental_with_its_lines()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    Van("JW2TENT", 4)
                    Dim t As New DataTable("Table")
                    For Each c In {"CRD_SNO", "CRD_PMCOD", "CRD_PMID", "CRD_QTY", "CRD_BUN", "CRD_RATE", "CRD_TOT"}
@@ -396,7 +396,7 @@ Public Class JobWorkTests
     <Fact>
     Public Sub A_rental_is_returned_with_its_charge()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    Van("JW2TENT3", 4)
                    Dim t As New DataTable("Table")
                    For Each c In {"CRD_SNO", "CRD_PMCOD", "CRD_PMID", "CRD_QTY", "CRD_BUN", "CRD_RATE", "CRD_TOT"}
@@ -431,7 +431,7 @@ Public Class JobWorkTests
     <Fact>
     Public Sub A_rentals_document_list_is_kept()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    m.RentalIssueToolStripMenuItem.PerformClick()
                    Dim f = m.MdiChildren.OfType(Of RentIssue)().Last()
                    f.txtorderno.Text = "JW2R2"
@@ -448,7 +448,7 @@ Public Class JobWorkTests
     <Fact>
     Public Sub Delivery_entry_records_who_delivered_a_pending_bill()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    Exec("delete from salhead where sh_no = 'JW2D1'", "insert into delmas (dm_cod, dm_nm) select 'JW2DM', 'VINOD' where not exists (select 1 from delmas where dm_cod = 'JW2DM')",
                         "insert into salhead (sh_no, sh_brcod, sh_brid, sh_dt, sh_tc, sh_typ, sh_cucod, sh_name, sh_amt) select 'JW2D1', 'HO', br_id, '" & Format(m_Date, "yyyy-MM-dd") & "', '50', 1, 'C001', 'JW2 PARTY', 75 from brmas where br_cod = 'HO'")
                    m.DeliveryEntryToolStripMenuItem.PerformClick()

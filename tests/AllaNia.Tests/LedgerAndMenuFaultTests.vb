@@ -6,7 +6,7 @@ Public Class LedgerAndMenuFaultTests
     <Fact>
     Public Sub Location_return_of_a_location_with_nothing_issued_lists_no_product()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    Exec("insert into location (l_no, l_des) select 'H8VAN', 'EMPTY VAN' where not exists (select 1 from location where l_no = 'H8VAN')")
                    Try
                        Dim f = OpenFrom(Of LocReturn)(m.LocationIssueToolStripMenuItem1)

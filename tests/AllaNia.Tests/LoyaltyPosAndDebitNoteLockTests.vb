@@ -6,7 +6,7 @@ Public Class LoyaltyPosAndDebitNoteLockTests
     <Fact>
     Public Sub A_loyalty_types_line_typed_after_a_header_click_is_tabbed_out_of_and_saved()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    Try
                        Dim f = OpenFrom(Of LoyaltyType)(m.LoyaltyTypesToolStripMenuItem)
                        TypeIn(f.TxtCode, "")
@@ -33,8 +33,8 @@ Public Class LoyaltyPosAndDebitNoteLockTests
     <Fact>
     Public Sub POS_s_Copy_shows_the_copy_panel_and_its_Ok_takes_the_saved_bill()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
-                   T2.Account("X58SALES", "X58 SALES ACCOUNT", "SA")
+                   Dim m = Steps.Admin()
+                   Steps.Account("X58SALES", "X58 SALES ACCOUNT", "SA")
                    Exec("insert into promas (pm_cod, pm_nm, pm_un, pm_srt, pm_mrp, pm_saaccod) select 'X58P', 'ITEM X58P', 1, 15, 15, 'X58SALES' where not exists (select 1 from promas where pm_cod = 'X58P')",
                         "insert into stomas (st_cod, st_pmid, st_brcod, st_qty, st_nrt, st_srt, st_mrp) select pm_cod, pm_id, 'HO', 50, 5, 15, 15 from promas where pm_cod = 'X58P' and not exists (select 1 from stomas where st_cod = 'X58P')")
                    Dim p = OpenFrom(Of POSNEW)(m.POSBillingToolStripMenuItem)
@@ -65,9 +65,9 @@ Public Class LoyaltyPosAndDebitNoteLockTests
     <Fact>
     Public Sub A_debit_note_s_lone_dot_code_goes_to_the_narration_and_is_not_saved_as_a_line()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
-                   T2.Account("X58PU", "X58 PURCHASES", "PU")
-                   T2.Account("X58PV", "X58 PURCHASES 2", "PU")
+                   Dim m = Steps.Admin()
+                   Steps.Account("X58PU", "X58 PURCHASES", "PU")
+                   Steps.Account("X58PV", "X58 PURCHASES 2", "PU")
                    Dim f = OpenFrom(Of DRNote)(m.DrNote)
                    f.TxtVou.Select()
                    Dim vn = Val(f.TxtVou.Text)

@@ -4,7 +4,7 @@ Imports allaNia
 Public Class LoyaltyTests
     ''' <summary>Product code of group gc at rate, 30 in stock at HO, sold to the sales account L46SALES.</summary>
     Private Shared Sub Product(code As String, gc As String, rate As Double)
-        T2.Account("L46SALES", "L46 SALES ACCOUNT", "SA")
+        Steps.Account("L46SALES", "L46 SALES ACCOUNT", "SA")
         Exec("insert into promas (pm_cod, pm_nm, pm_un, pm_srt, pm_mrp, pm_ig, pm_saaccod) select '" & code & "', 'ITEM " & code & "', 1, " & rate & ", " & rate & ", '" & gc & "', 'L46SALES' where not exists (select 1 from promas where pm_cod = '" & code & "')",
              "insert into stomas (st_cod, st_pmid, st_brcod, st_qty, st_nrt, st_srt, st_mrp) select '" & code & "', pm_id, 'HO', 30, " & rate / 2 & ", " & rate & ", " & rate & " from promas where pm_cod = '" & code & "' and not exists (select 1 from stomas where st_cod = '" & code & "')")
     End Sub
@@ -12,7 +12,7 @@ Public Class LoyaltyTests
     <Fact>
     Public Sub A_tier_1_members_bill_takes_the_types_discount_for_the_group_of_a_product()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    Dim was = Screens.Scalar("select coalesce(sy_cusloy, 0) from sysc")
                    Try
                        Product("L46A", "L46G", 10)
@@ -41,10 +41,10 @@ Public Class LoyaltyTests
                        TypeIn(b.TxtMob, "9000000461")
                        b.TxtRc.Text = "R01"
                        TypeIn(b.TxtCrCode, "CASH")
-                       T2.Cell(b.KtFlex1, 1, 1, "L46A")
-                       T2.Cell(b.KtFlex1, 1, 3, "2")
-                       T2.Cell(b.KtFlex1, 2, 1, "L46B")
-                       T2.Cell(b.KtFlex1, 2, 3, "5")
+                       Steps.Cell(b.KtFlex1, 1, 1, "L46A")
+                       Steps.Cell(b.KtFlex1, 1, 3, "2")
+                       Steps.Cell(b.KtFlex1, 2, 1, "L46B")
+                       Steps.Cell(b.KtFlex1, 2, 3, "5")
                        ' 2 x 10 less 10 %, and 5 x 4 with no line for its group.
                        Assert.Equal(2.0, Val(b.KtFlex1.TextMatrix(1, 13)))
                        Assert.Equal(0.0, Val(b.KtFlex1.TextMatrix(2, 13)))
@@ -56,7 +56,7 @@ Public Class LoyaltyTests
                        Finally
                            Ui.CloseModalForms = False
                        End Try
-                       Dim bill = T2.Q("select h.sh_amt, h.sh_disamt, d.sd_disamt from salhead h join saldet d on d.sd_shid = h.sh_id where d.sd_pc = 'L46A' order by h.sh_id desc").Rows(0)
+                       Dim bill = Steps.Q("select h.sh_amt, h.sh_disamt, d.sd_disamt from salhead h join saldet d on d.sd_shid = h.sh_id where d.sd_pc = 'L46A' order by h.sh_id desc").Rows(0)
                        Assert.Equal(40.0, CDbl(bill("sh_amt")))
                        Assert.Equal(2.0, CDbl(bill("sh_disamt")))
                        Assert.Equal(2.0, CDbl(bill("sd_disamt")))
@@ -76,7 +76,7 @@ Public Class LoyaltyTests
     ''' (3 % on group L59G) and product L59A at 17.50 of that group; the settings are put back after.</summary>
     Private Shared Sub WithLoyalty(body As Action(Of Mainform))
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    Dim was = Rows("select sy_cusloy, sy_cuspoint, sy_samedayredeem from sysc")(0)
                    Try
                        Product("L59A", "L59G", 17.5)

@@ -16,7 +16,7 @@ Public Class PurchaseReportTests
             "insert into lpohead (bi_vno, bi_brcod, bi_dt, bi_sucod, bi_flg, bi_no) values (9601, 'HO', '2026-08-05', 'S001', 'N', null), (9602, 'HO', '2026-08-06', 'S001', 'A', '9602'); " &
             "insert into lpodet (bi_vno, bi_sno, bi_pmcod, bi_qty, bi_frq, bi_rt) values (9601, 1, 'PR2O1', 5, 1, 8), (9602, 1, 'PR2O1', 2, 0, 8)")
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    m.PendingPurchaseOrderToolStripMenuItem.PerformClick()
                    Ui.Until(Function() Ui.Open(Of PendPuOrd)() IsNot Nothing)
                    Dim f = Ui.Open(Of PendPuOrd)()
@@ -40,7 +40,7 @@ Public Class PurchaseReportTests
     <Fact>
     Public Sub Pending_purchase_order_refuses_a_from_date_after_the_to_date()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    m.PendingPurchaseOrderToolStripMenuItem.PerformClick()
                    Ui.Until(Function() Ui.Open(Of PendPuOrd)() IsNot Nothing)
                    Dim f = Ui.Open(Of PendPuOrd)()
@@ -61,7 +61,7 @@ Public Class PurchaseReportTests
             "insert into promas (pm_cod, pm_nm, pm_cc, pm_un) values ('PR2A1','ADHOC GHEE','GEN',2); " &
             "insert into stomas (st_cod, st_brcod, st_tc, st_qty, st_mi, st_prt, st_dt) values ('PR2A1', 'HO', 'AD', 6, '6', 10, '2026-08-07'), ('PR2A1', 'HO', 'AD', 4, '0', 10, '2026-08-08')")
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    m.AdhocPendingRegisterToolStripMenuItem.PerformClick()
                    Ui.Until(Function() Ui.Open(Of AdhocRegNew)() IsNot Nothing)
                    Dim f = Ui.Open(Of AdhocRegNew)()
@@ -93,7 +93,7 @@ Public Class PurchaseReportTests
     <Fact>
     Public Sub Purchase_register_lists_a_posted_grn_and_its_lines()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    Account("PR2GSUP", "PR2 GRN SUPPLIER", "SC")
                    Account("PR2PUR", "PR2 PURCHASE", "PU")
                    Sql("update acmas set ac_typ = 1 where ac_cod = 'PR2GSUP'; delete from promas where pm_cod = 'PR2P0' and not exists (select 1 from stomas where st_cod = 'PR2P0'); " &
@@ -153,7 +153,7 @@ Public Class PurchaseReportTests
             "insert into prethead (rh_no, rh_brcod, rh_dt, rh_sup, rh_tot, rh_disamt, rh_taxamt) values ('PR2R1', 'HO', '2026-04-12', 'S001', 50, 0, 6); " &
             "insert into pretdet (rd_rhid, rd_no, rd_brcod, rd_dt, rd_sno, rd_pc, rd_qty, rd_prt, rd_tot, rd_taxamt) select rh_id, rh_no, 'HO', rh_dt, 1, 'PR2P9', 5, 10, 50, 6 from prethead where rh_no = 'PR2R1'")
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    m.PurchaseReturnRegisterToolStripMenuItem.PerformClick()
                    Ui.Until(Function() Ui.Open(Of PurchaseRetReg)() IsNot Nothing)
                    Dim f = Ui.Open(Of PurchaseRetReg)()
@@ -180,7 +180,7 @@ Public Class PurchaseReportTests
         Grn("PR2G3", "2026-05-14", 0, "PR2P3", 10, 8, 12, 4, 0, 0)
         Sql("insert into stomas (st_cod, st_brcod, st_qty, st_prt) values ('PR2P3', 'HO', 7, 10)")
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    Dim f As New PurchaseBillWise
                    f.MdiParent = m
                    f.Show()
@@ -205,7 +205,7 @@ Public Class PurchaseReportTests
     Public Sub Purchase_register_billwise_lists_the_lines_of_each_bill()
         Grn("PR2G4", "2026-06-16", 0, "PR2P4", 20, 20, 25, 3, 6, 3)
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    m.BillWisePurhaseToolStripMenuItem.PerformClick()
                    Ui.Until(Function() Ui.Open(Of PurchaseRegBillwise)() IsNot Nothing)
                    Dim f = Ui.Open(Of PurchaseRegBillwise)()
@@ -231,7 +231,7 @@ Public Class PurchaseReportTests
         Grn("PR2G5", "2026-07-18", 2, "PR2P5", 800, 800, 900, 10, 0, 0, "97, 80")
         Grn("PR2G6", "2026-07-19", 0, "PR2P6", 10, 10, 12, 1, 0, 0)
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    m.PurchaseRegisterImportToolStripMenuItem.PerformClick()
                    Ui.Until(Function() Ui.Open(Of ImportPuReg)() IsNot Nothing)
                    Dim f = Ui.Open(Of ImportPuReg)()
@@ -262,7 +262,7 @@ Public Class PurchaseReportTests
             "insert into tfrhead (sh_no, sh_brcod, sh_dt, sh_cucod, sh_amt) values ('PR2T1', 'HO', '2026-02-20', 'B2', 120), ('PR2T2', 'HO', '2026-02-21', 'B2', 80); " &
             "insert into rcthead (rh_grn, rh_brcod, rh_dt, rh_rn, rh_sup, rh_typ) select 'PR2G7', 'B2', '2026-02-22', 'PR2T2', br_accod, 1 from brmas where br_cod = 'HO'")
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    m.PendingTransferToUpdateToolStripMenuItem.PerformClick()
                    Ui.Until(Function() Ui.Open(Of UnUpdReg)() IsNot Nothing)
                    Dim f = Ui.Open(Of UnUpdReg)()
@@ -283,14 +283,14 @@ Public Class PurchaseReportTests
 
     <Fact>
     Public Sub Gstr1_b2b_adds_the_purchase_returns_to_registered_suppliers()
-        Ui.Run(Sub() T2.Admin())
-        T2.Account("PR2SUP", "PR2 REGD SUPPLIER", "SC")
+        Ui.Run(Sub() Steps.Admin())
+        Steps.Account("PR2SUP", "PR2 REGD SUPPLIER", "SC")
         Sql("update acaddress set ad_stno = '32PRTWO1234F1Z5', ad_state = '32' where ad_acid = (select ac_id from acmas where ac_cod = 'PR2SUP'); " &
             "delete from pretdet where rd_no = 'PR2R2'; delete from prethead where rh_no = 'PR2R2'; " &
             "insert into prethead (rh_no, rh_brcod, rh_dt, rh_sup, rh_tot, rh_disamt, rh_taxamt) values ('PR2R2', 'HO', '2026-01-22', 'PR2SUP', 200, 0, 24); " &
             "insert into pretdet (rd_rhid, rd_no, rd_brcod, rd_dt, rd_sno, rd_pc, rd_qty, rd_prt, rd_ptax, rd_tot, rd_taxamt) select rh_id, rh_no, 'HO', rh_dt, 1, 'PR2P9', 2, 100, 12, 200, 24 from prethead where rh_no = 'PR2R2'")
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    Dim f As New GSTR1B2B
                    f.MdiParent = m
                    f.Show()
@@ -318,7 +318,7 @@ Public Class PurchaseReportTests
             "insert into lpohead (bi_vno, bi_brcod, bi_dt, bi_sucod, bi_flg) values (9603, 'HO', '2026-10-21', 'S001', 'N'); " &
             "insert into lpodet (bi_vno, bi_sno, bi_pmcod, bi_qty) values (9603, 1, 'PR2C1', 2)")
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    Dim f = OpenFrom(Of PoAnalysis)(m.ConsolidatedPOToolStripMenuItem)
                    f.DtpFr.Value = New Date(2026, 10, 1)
                    f.DtPto.Value = New Date(2026, 10, 31)
@@ -347,7 +347,7 @@ Public Class PurchaseReportTests
             "insert into stkentry (sh_vn, sh_brcod, sh_dt, sh_uflg) values (9701, 'HO', '2026-08-25', 'Y'), (9702, 'HO', '2026-08-26', ''); " &
             "insert into stkentrydet (sd_vn, sd_brcod, sd_sno, sd_pc, sd_qty, sd_bqty, sd_rate) values (9701, 'HO', 1, 'PR2S1', 8, 10, 4), (9702, 'HO', 1, 'PR2S1', 5, 5, 4)")
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    Dim f = OpenFrom(Of UPDStocklist)(m.UpdatedPDTStockReportToolStripMenuItem)
                    f.DtpFr.Value = New Date(2026, 8, 25)
                    f.DtPto.Value = New Date(2026, 8, 26)

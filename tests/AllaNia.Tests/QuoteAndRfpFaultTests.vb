@@ -10,12 +10,12 @@ Public Class QuoteAndRfpFaultTests
     <Fact>
     Public Sub The_quotation_grid_keeps_its_discount_heading_when_a_line_is_totalled()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    Product("H4Q1", 15, 0)
                    Dim q = OpenFrom(Of QUOTE)(m.QuotationToolStripMenuItem)
                    TypeIn(q.TxtRc, "R01")
-                   T2.Cell(q.KtFlex1, 1, 1, "H4Q1")
-                   T2.Cell(q.KtFlex1, 1, 3, "2")
+                   Steps.Cell(q.KtFlex1, 1, 1, "H4Q1")
+                   Steps.Cell(q.KtFlex1, 1, 3, "2")
                    Assert.Equal(30.0, Val(q.LblNet.Text))
                    Assert.Equal("Disc%", q.KtFlex1.TextMatrix(0, 8))
                    CloseAll()
@@ -25,12 +25,12 @@ Public Class QuoteAndRfpFaultTests
     <Fact>
     Public Sub A_request_for_proposal_confirmed_with_no_supplier_ticked_keeps_its_lines()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    Product("H4Q2", 10, 0)
                    Dim f = OpenFrom(Of RFP)(m.ReToolStripMenuItem)
                    f.TxtRc.Text = "R01"
-                   T2.Cell(f.KtFlex1, 1, 1, "H4Q2")
-                   T2.Cell(f.KtFlex1, 1, 3, "4")
+                   Steps.Cell(f.KtFlex1, 1, 1, "H4Q2")
+                   Steps.Cell(f.KtFlex1, 1, 3, "4")
                    f.BtnPrint.PerformClick()
                    Ui.AnswerYes = True
                    Try
@@ -49,7 +49,7 @@ Public Class QuoteAndRfpFaultTests
     <Fact>
     Public Sub A_tax_inclusive_rate_in_a_request_for_proposal_is_taken_net_of_its_tax()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    Product("H4Q3", 110, 10)
                    Dim incl = m_Incl
                    ' The company's rates include tax.
@@ -57,8 +57,8 @@ Public Class QuoteAndRfpFaultTests
                    Try
                        Dim f = OpenFrom(Of RFP)(m.ReToolStripMenuItem)
                        f.TxtRc.Text = "R01"
-                       T2.Cell(f.KtFlex1, 1, 1, "H4Q3")
-                       T2.Cell(f.KtFlex1, 1, 3, "1")
+                       Steps.Cell(f.KtFlex1, 1, 1, "H4Q3")
+                       Steps.Cell(f.KtFlex1, 1, 3, "1")
                        ' 110 with 10% tax in it is 100 before tax.
                        Assert.Equal(100.0, Val(f.KtFlex1.get_TextMatrix(1, 10)))
                        CloseAll()

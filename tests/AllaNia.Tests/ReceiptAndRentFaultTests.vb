@@ -30,7 +30,7 @@ Public Class ReceiptAndRentFaultTests
     Public Sub A_receipt_number_whose_lookup_fails_is_not_taken_for_the_voucher_shown_before()
         Ui.Run(Sub()
                    Dim m = Admin()
-                   Dim shown = T2.PostReceipt(m_Date, "C001", 135, "H5RV1")
+                   Dim shown = Steps.PostReceipt(m_Date, "C001", 135, "H5RV1")
                    Dim f = OpenFrom(Of ReceiptVoucher)(m.Receipt_Voucher)
                    Dim fresh = f.Txtvou.Text
                    Assert.False(TypeIn(f.Txtvou, CStr(shown)))

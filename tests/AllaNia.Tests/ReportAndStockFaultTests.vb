@@ -21,7 +21,7 @@ Public Class ReportAndStockFaultTests
     <Fact>
     Public Sub Balance_transfer_with_no_branch_picked_stops_before_its_questions()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    Dim f = OpenFrom(Of BalanceTransfer)(m.Baltfr)
                    Dim sure = Asked("Are You Sure")
                    Dim none = Asked("No branch selected")
@@ -39,9 +39,9 @@ Public Class ReportAndStockFaultTests
     <Fact>
     Public Sub Agewise_outstanding_shown_twice_keeps_one_set_of_group_totals()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
-                   T2.Account("T4A1", "T4 AGE PARTY", "SD")
-                   T2.PostJv(New Date(2026, 9, 1), "T4 AGE", "T4A1", "250", "0", "CASH", "0", "250")
+                   Dim m = Steps.Admin()
+                   Steps.Account("T4A1", "T4 AGE PARTY", "SD")
+                   Steps.PostJv(New Date(2026, 9, 1), "T4 AGE", "T4A1", "250", "0", "CASH", "0", "250")
                    Dim f = OpenFrom(Of AgeOutNew)(m.AgewiseOutstandingToolStripMenuItem)
                    f.TxtCode.Text = "T4A1"
                    f.MskDtt.Value = New Date(2027, 3, 31)
@@ -58,13 +58,13 @@ Public Class ReportAndStockFaultTests
     <Fact>
     Public Sub Agewise_summary_of_a_party_leaves_out_the_age_columns_of_a_settled_party_before_it()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    ' T4B1's old bill and its recent unadjusted receipt net to nothing; T4B2 owes 100.
-                   T2.Account("T4B1", "T4 AGE SETTLED", "SD")
-                   T2.Account("T4B2", "T4 AGE OWING", "SD")
-                   T2.PostJv(New Date(2026, 4, 10), "T4 AGE", "T4B1", "300", "0", "CASH", "0", "300")
-                   T2.PostReceipt(New Date(2026, 12, 1), "T4B1", 300, "T4R1")
-                   T2.PostJv(New Date(2026, 12, 10), "T4 AGE", "T4B2", "100", "0", "CASH", "0", "100")
+                   Steps.Account("T4B1", "T4 AGE SETTLED", "SD")
+                   Steps.Account("T4B2", "T4 AGE OWING", "SD")
+                   Steps.PostJv(New Date(2026, 4, 10), "T4 AGE", "T4B1", "300", "0", "CASH", "0", "300")
+                   Steps.PostReceipt(New Date(2026, 12, 1), "T4B1", 300, "T4R1")
+                   Steps.PostJv(New Date(2026, 12, 10), "T4 AGE", "T4B2", "100", "0", "CASH", "0", "100")
                    Dim f = OpenFrom(Of AgeOutNew)(m.AgewiseOutstandingToolStripMenuItem)
                    f.MskDtt.Value = New Date(2026, 12, 17)
                    f.ChkUnadj.Checked = True
@@ -80,7 +80,7 @@ Public Class ReportAndStockFaultTests
     <Fact>
     Public Sub Bill_edit_left_with_Escape_asks_once()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    Dim f = OpenFrom(Of BillEdit)(m.BillEditToolStripMenuItem)
                    Dim before = Asked("Do You Want to Exit")
                    Ui.AnswerYes = True
@@ -97,7 +97,7 @@ Public Class ReportAndStockFaultTests
     <Fact>
     Public Sub An_assembly_line_stays_when_the_same_branch_is_passed_again()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    Product("T4AS", 20, 10)
                    Dim b = OpenFrom(Of Billing)(m.BillingToolStripMenuItem)
                    b.TxtRc.Text = "R01"
@@ -107,7 +107,7 @@ Public Class ReportAndStockFaultTests
                                            Dim a = Application.OpenForms.OfType(Of Assemb)().FirstOrDefault(Function(x) x.Visible)
                                            If a Is Nothing Then Return
                                            tm.Stop()
-                                           T2.Cell(a.KtFlex1, 1, 1, "T4AS")
+                                           Steps.Cell(a.KtFlex1, 1, 1, "T4AS")
                                            Leave(a.txtBranch)
                                            code = a.KtFlex1.TextMatrix(1, 1)
                                            a.Close()

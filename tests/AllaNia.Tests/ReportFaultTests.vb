@@ -32,7 +32,7 @@ Public Class ReportFaultTests
     <Fact>
     Public Sub Date_wise_GP_of_a_day_without_sales_shows_only_the_total()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    Dim f = OpenFrom(Of GpDate)(m.DateWiseGPToolStripMenuItem)
                    f.DtpFr.Value = New Date(2026, 10, 7)
                    f.DtpTo.Value = New Date(2026, 10, 7)
@@ -47,7 +47,7 @@ Public Class ReportFaultTests
     <Fact>
     Public Sub Bill_wise_GP_gives_the_rates_of_a_line_sold_without_a_pack_size()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    If Scalar("select count(*) from salhead where sh_no = 'T69GB'") = "0" Then
                        Exec("insert into salhead (sh_no, sh_dt, sh_brcod, sh_cucod, sh_name, sh_rc, sh_typ, sh_amt, sh_disamt, sh_tax, sh_cess, sh_coi) values ('T69GB', '2026-10-08', 'HO', 'C001', 'T69 CUSTOMER', 'R01', 0, 200, 0, 0, 0, 0)",
                             "insert into saldet (sd_shid, sd_dt, sd_slno, sd_pn, sd_uom, sd_qty, sd_frq, sd_un, sd_bun, sd_amt, sd_disamt, sd_lcost) select sh_id, sh_dt, 1, 'T69PEN', 'NOS', 4, 0, 1, 0, 200, 0, 37.5 from salhead where sh_no = 'T69GB'")
@@ -67,7 +67,7 @@ Public Class ReportFaultTests
     <Fact>
     Public Sub A_job_without_a_salesman_loads_into_job_entry()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    If Scalar("select count(*) from jobmas where jm_no = 'T69-J1'") = "0" Then Job("T69-J1")
                    Dim errors = Ui.Errors.Count
                    Dim f = OpenFrom(Of JobMas)(m.JobEntryToolStripMenuItem)
@@ -82,7 +82,7 @@ Public Class ReportFaultTests
     <Fact>
     Public Sub Job_register_shown_again_from_a_job_s_lines_keeps_that_job_s_lines()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    If Scalar("select count(*) from jobmas where jm_no = 'T69-J2'") = "0" Then Job("T69-J2")
                    Dim f = OpenFrom(Of JobRegister)(m.JobRegisterToolStripMenuItem)
                    f.DtpFr.Value = Date.Today
@@ -104,7 +104,7 @@ Public Class ReportFaultTests
     <Fact>
     Public Sub Job_import_stock_out_converts_the_lines_left_ticked_when_other_cells_are_clicked()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    Try
                        Account("T69J1", "T69 JOB PARTY", "SD")
                        Exec("insert into promas (pm_cod, pm_nm, pm_hnm) select 'T69JP', 'T69 JOB ITEM', 'T69 JOB ITEM' where not exists (select 1 from promas where pm_cod = 'T69JP')",

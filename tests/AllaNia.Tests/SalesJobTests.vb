@@ -6,7 +6,7 @@ Imports allaNia
 Public Class SalesJobTests
     ''' <summary>Product code at rate with qty in stock at HO, sold to the sales account S2SALES.</summary>
     Private Shared Sub Product(code As String, rate As Double, qty As Double)
-        T2.Account("S2SALES", "S2 SALES ACCOUNT", "SA")
+        Steps.Account("S2SALES", "S2 SALES ACCOUNT", "SA")
         Dim Srv As New DBService.DBService With {.Url = m_URL}
         For Each s In {"insert into promas (pm_cod, pm_nm, pm_un, pm_srt, pm_mrp, pm_saaccod) select '" & code & "', 'ITEM " & code & "', 1, " & rate & ", " & rate & ", 'S2SALES' where not exists (select 1 from promas where pm_cod = '" & code & "')",
                        "insert into stomas (st_cod, st_pmid, st_brcod, st_qty, st_nrt, st_srt, st_mrp) select '" & code & "', pm_id, 'HO', " & qty & ", " & rate / 2 & ", " & rate & ", " & rate & " from promas where pm_cod = '" & code & "' and not exists (select 1 from stomas where st_cod = '" & code & "')"}
@@ -15,7 +15,7 @@ Public Class SalesJobTests
     End Sub
 
     Private Shared Function Stock(code As String) As Double
-        Return CDbl(T2.Q("select sum(st_qty) from stomas where st_cod = '" & code & "' and st_brcod = 'HO'").Rows(0)(0))
+        Return CDbl(Steps.Q("select sum(st_qty) from stomas where st_cod = '" & code & "' and st_brcod = 'HO'").Rows(0)(0))
     End Function
 
     ''' <summary>Closes the screens the test opened; a search a closing screen opens is closed too.</summary>
@@ -31,7 +31,7 @@ Public Class SalesJobTests
     <Fact>
     Public Sub A_POS_bill_is_saved_with_its_counter()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    Product("S2POS", 20, 40)
                    Dim c As New CounterOpen()
                    c.Show()
@@ -53,7 +53,7 @@ Public Class SalesJobTests
                        Ui.CloseModalForms = False
                    End Try
                    Assert.Equal(before - 1, Stock("S2POS"))
-                   Dim bill = T2.Q("select sh_amt, sh_couid from salhead h join saldet d on d.sd_shid = h.sh_id where d.sd_pc = 'S2POS' order by h.sh_id desc").Rows(0)
+                   Dim bill = Steps.Q("select sh_amt, sh_couid from salhead h join saldet d on d.sd_shid = h.sh_id where d.sd_pc = 'S2POS' order by h.sh_id desc").Rows(0)
                    Assert.Equal(20.0, CDbl(bill("sh_amt")))
                    Assert.Equal(CDbl(counter), CDbl(bill("sh_couid")))
                    Close()
@@ -62,10 +62,10 @@ Public Class SalesJobTests
     <Fact>
     Public Sub A_POS_bill_posts_its_GST_to_the_rates_GST_accounts()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    Product("S2TAX", 112, 40)
-                   T2.Account("S2CGST", "S2 CGST OUTPUT", "CUL")
-                   T2.Account("S2SGST", "S2 SGST OUTPUT", "CUL")
+                   Steps.Account("S2CGST", "S2 CGST OUTPUT", "CUL")
+                   Steps.Account("S2SGST", "S2 SGST OUTPUT", "CUL")
                    Dim Srv As New DBService.DBService With {.Url = m_URL}
                    For Each s In {"update promas set pm_tps = 12 where pm_cod = 'S2TAX'",
                                   "insert into ptxmas (tx_per, tx_nm, tx_cgstac, tx_sgstac) values (12, 'GST 12', 'S2CGST', 'S2SGST') on conflict (tx_per) do update set tx_cgstac = 'S2CGST', tx_sgstac = 'S2SGST'"}
@@ -82,9 +82,9 @@ Public Class SalesJobTests
                    Finally
                        Ui.CloseModalForms = False
                    End Try
-                   Dim d = T2.Q("select h.sh_no, d.sd_amt - d.sd_disamt as txble, d.sd_cgstamt, d.sd_sgstamt from salhead h join saldet d on d.sd_shid = h.sh_id where d.sd_pc = 'S2TAX' order by h.sh_id desc").Rows(0)
+                   Dim d = Steps.Q("select h.sh_no, d.sd_amt - d.sd_disamt as txble, d.sd_cgstamt, d.sd_sgstamt from salhead h join saldet d on d.sd_shid = h.sh_id where d.sd_pc = 'S2TAX' order by h.sh_id desc").Rows(0)
                    Assert.True(CDbl(d("sd_cgstamt")) > 0, "no CGST on the line")
-                   Dim Credit = Function(code As String) CDbl(T2.Q("select coalesce(sum(le_amt), 0) from ledger where le_vtyp = '02' and le_tc = '2' and le_bc = 'HO' and le_rn = '" & CStr(d("sh_no")) & "' and le_cod = '" & code & "'").Rows(0)(0))
+                   Dim Credit = Function(code As String) CDbl(Steps.Q("select coalesce(sum(le_amt), 0) from ledger where le_vtyp = '02' and le_tc = '2' and le_bc = 'HO' and le_rn = '" & CStr(d("sh_no")) & "' and le_cod = '" & code & "'").Rows(0)(0))
                    Assert.Equal(CDbl(d("txble")), Credit("S2SALES"), 2)
                    Assert.Equal(CDbl(d("sd_cgstamt")), Credit("S2CGST"), 2)
                    Assert.Equal(CDbl(d("sd_sgstamt")), Credit("S2SGST"), 2)
@@ -95,7 +95,7 @@ Public Class SalesJobTests
     <Fact>
     Public Sub A_POS_bill_of_a_product_whose_MRP_is_0_is_saved()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    Product("S2M0", 12, 10)
                    Dim Srv As New DBService.DBService With {.Url = m_URL}
                    Assert.True(Srv.fbUPDAquery(m_Constring, "update stomas set st_mrp = 0 where st_cod = 'S2M0'", "", ""))
@@ -112,7 +112,7 @@ Public Class SalesJobTests
                    Finally
                        Ui.CloseModalForms = False
                    End Try
-                   Dim line = T2.Q("select h.sh_amt, d.sd_mrp from salhead h join saldet d on d.sd_shid = h.sh_id where d.sd_pc = 'S2M0' order by h.sh_id desc").Rows(0)
+                   Dim line = Steps.Q("select h.sh_amt, d.sd_mrp from salhead h join saldet d on d.sd_shid = h.sh_id where d.sd_pc = 'S2M0' order by h.sh_id desc").Rows(0)
                    Assert.Equal(12.0, CDbl(line("sh_amt")))
                    Assert.Equal(0.0, CDbl(line("sd_mrp")))
                    Close()
@@ -137,14 +137,14 @@ Public Class SalesJobTests
     <Fact>
     Public Sub A_quotation_is_saved_and_loaded_again()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    Product("S2QT", 15, 10)
                    Dim q = Screens.OpenFrom(Of QUOTE)(m.QuotationToolStripMenuItem)
                    TypeIn(q.TxtRc, "R01")
                    TypeIn(q.TxtCrCode, "C001")
-                   T2.Cell(q.KtFlex1, 1, 1, "S2QT")
+                   Steps.Cell(q.KtFlex1, 1, 1, "S2QT")
                    Assert.StartsWith("ITEM S2QT", q.KtFlex1.TextMatrix(1, 2))
-                   T2.Cell(q.KtFlex1, 1, 3, "4")
+                   Steps.Cell(q.KtFlex1, 1, 3, "4")
                    Assert.Equal(60.0, Val(q.LblNet.Text))
                    Ui.CloseModalForms = True
                    Try
@@ -179,7 +179,7 @@ Public Class SalesJobTests
     <Fact>
     Public Sub A_sales_return_of_a_bill_is_saved_and_brings_the_stock_back()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    Product("S2RT", 10, 20)
                    Dim no = Bill("S2RT", 3, 10)
                    Dim before = Stock("S2RT")
@@ -189,7 +189,7 @@ Public Class SalesJobTests
                    c.txtorderno.Text = no
                    c.BtnSrt.PerformClick()
                    Assert.Equal("S2RT", c.KtFlex1.TextMatrix(1, 1))
-                   T2.Cell(c.KtFlex1, 1, 3, "1")
+                   Steps.Cell(c.KtFlex1, 1, 3, "1")
                    Assert.Equal(10.0, Val(c.LblNet.Text))
                    Ui.CloseModalForms = True
                    Try
@@ -219,7 +219,7 @@ Public Class SalesJobTests
     <Fact>
     Public Sub A_transfer_is_cancelled_and_its_stock_comes_back()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    Product("S2TC", 8, 30)
                    Dim before = Stock("S2TC")
                    Dim no = Transfer("S2TC", 5, 8)
@@ -243,7 +243,7 @@ Public Class SalesJobTests
     <Fact>
     Public Sub A_transfer_copy_is_shown_and_an_unknown_number_is_refused()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    Product("S2TP", 9, 30)
                    Dim no = Transfer("S2TP", 2, 9)
                    Dim f = Screens.OpenFrom(Of Tfrcopy)(m.TransferCopyToolStripMenuItem)
@@ -260,7 +260,7 @@ Public Class SalesJobTests
     <Fact>
     Public Sub A_member_redeems_points()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    Dim Srv As New DBService.DBService With {.Url = m_URL}
                    For Each s In {"insert into loyaltymas (lm_cod, lm_nm, lm_mobile, lm_inactive) select 'S2L1', 'S2 MEMBER', '9000000216', 0 where not exists (select 1 from loyaltymas where lm_cod = 'S2L1')",
                                   "insert into points (p_lmcod, p_dt, p_billno, p_brcod, p_pointamt, p_trn) values ('S2L1', now() - interval '1 day', 'S2EARN', 'HO', 100, 1)"}
@@ -290,7 +290,7 @@ Public Class SalesJobTests
     <Fact>
     Public Sub An_e_invoice_copy_lists_and_shows_an_e_invoiced_bill()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    Product("S2EI", 12, 20)
                    Dim no = Bill("S2EI", 2, 12)
                    Dim Srv As New DBService.DBService With {.Url = m_URL}
@@ -309,7 +309,7 @@ Public Class SalesJobTests
     <Fact>
     Public Sub An_e_creditnote_copy_lists_an_e_invoiced_sales_return()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    Product("S2EC", 7, 20)
                    Dim r As New ClassBilling With {.Billtype = 2, .Brcod = "HO", .Crcode = "C001", .Rc = "R01", .Tot = 7, .Netamt = 7, .BillDate = m_Date, .Refdt = Format(m_Date, "yyyy-MM-dd"),
                                                    .Orddet = "<NewDataSet><Table><TRD_PC>S2EC</TRD_PC><TRD_QTY>1</TRD_QTY><TRD_BUN>1</TRD_BUN><TRD_SRT>7</TRD_SRT></Table></NewDataSet>"}
@@ -327,13 +327,13 @@ Public Class SalesJobTests
     <Fact>
     Public Sub DC_to_invoice_shows_the_product_typed_into_its_grid_and_totals_the_line()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    Product("S2DJ", 11, 20)
                    Dim f = Screens.OpenFrom(Of DCtoInv)(m.DCToInvoiceToolStripMenuItem)
                    f.TxtCrCode.Text = "C001"
-                   T2.Cell(f.KtFlex1, 1, 1, "S2DJ")
+                   Steps.Cell(f.KtFlex1, 1, 1, "S2DJ")
                    Assert.StartsWith("ITEM S2DJ", f.KtFlex1.TextMatrix(1, 2))
-                   T2.Cell(f.KtFlex1, 1, 3, "3")
+                   Steps.Cell(f.KtFlex1, 1, 3, "3")
                    Assert.Equal(33.0, Val(f.LblNet.Text))
                    Close()
                End Sub)
@@ -342,7 +342,7 @@ Public Class SalesJobTests
     <Fact>
     Public Sub A_delivery_note_is_invoiced_through_DC_to_invoice()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    Product("S2DI", 11, 20)
                    Dim dc As New ClassBilling With {.Billtype = 2, .Brcod = "HO", .Crcode = "C001", .Rc = "R01", .Tot = 22, .Netamt = 22, .BillDate = m_Date,
                                                     .Orddet = "<NewDataSet><Table><TRD_PC>S2DI</TRD_PC><TRD_QTY>2</TRD_QTY><TRD_BUN>1</TRD_BUN><TRD_SRT>11</TRD_SRT></Table></NewDataSet>",
@@ -375,7 +375,7 @@ Public Class SalesJobTests
     <Fact>
     Public Sub An_offer_on_a_product_is_applied_to_a_POS_bill()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    Product("S2OF", 50, 40)
                    Dim Srv As New DBService.DBService With {.Url = m_URL}
                    For Each s In {"insert into offermas (om_name, om_typ, om_ptyp, om_pmcod, om_qty, om_amt, om_dis, om_dtf, om_dtt) select 'S2 OFFER', 1, 0, '', 0, 0, 10, current_date - 1, current_date + 1 where not exists (select 1 from offermas where om_name = 'S2 OFFER')",
@@ -394,7 +394,7 @@ Public Class SalesJobTests
                    Finally
                        Ui.CloseModalForms = False
                    End Try
-                   Dim bill = T2.Q("select h.sh_id, d.sd_disper from salhead h join saldet d on d.sd_shid = h.sh_id where d.sd_pc = 'S2OF' order by h.sh_id desc").Rows(0)
+                   Dim bill = Steps.Q("select h.sh_id, d.sd_disper from salhead h join saldet d on d.sd_shid = h.sh_id where d.sd_pc = 'S2OF' order by h.sh_id desc").Rows(0)
                    Assert.Equal(10.0, CDbl(bill("sd_disper")))
                    Assert.Equal("S2 OFFER", Screens.Scalar("select so_name from saloffer where so_shid = " & bill("sh_id").ToString()))
                    Close()
@@ -409,8 +409,8 @@ Public Class SalesJobTests
         b.TxtRc.Text = "R01"
         TypeIn(b.TxtCrCode, cus)
         For i = 0 To lines.Length - 1 Step 2
-            T2.Cell(b.KtFlex1, i \ 2 + 1, 1, CStr(lines(i)))
-            T2.Cell(b.KtFlex1, i \ 2 + 1, 3, CStr(lines(i + 1)))
+            Steps.Cell(b.KtFlex1, i \ 2 + 1, 1, CStr(lines(i)))
+            Steps.Cell(b.KtFlex1, i \ 2 + 1, 3, CStr(lines(i + 1)))
         Next
         Return b
     End Function
@@ -418,7 +418,7 @@ Public Class SalesJobTests
     <Fact>
     Public Sub A_Billing_cash_bill_of_two_products_takes_their_stock_and_posts_the_cash()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    Product("S2BA", 10, 30)
                    Product("S2BB", 4, 30)
                    Dim a = Stock("S2BA"), bb = Stock("S2BB")
@@ -443,7 +443,7 @@ Public Class SalesJobTests
     <Fact>
     Public Sub An_offer_on_a_product_is_listed_once_on_a_Billing_bill()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    Product("S2BO", 20, 30)
                    Dim Srv As New DBService.DBService With {.Url = m_URL}
                    For Each s In {"insert into offermas (om_name, om_typ, om_ptyp, om_pmcod, om_qty, om_amt, om_dis, om_dtf, om_dtt) select 'S2 BOFFER', 0, 0, '', 0, 5, 0, current_date - 1, current_date + 1 where not exists (select 1 from offermas where om_name = 'S2 BOFFER')",
@@ -475,7 +475,7 @@ Public Class SalesJobTests
     <Fact>
     Public Sub A_POS_credit_sale_is_saved_to_its_customer_and_debits_him()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    Product("S2PC", 25, 30)
                    Dim p = PosOf(m, "S2PC")
                    Assert.Equal(25.0, Val(p.Lblnet.Text))
@@ -491,7 +491,7 @@ Public Class SalesJobTests
                    Finally
                        Ui.CloseModalForms = False
                    End Try
-                   Dim bill = T2.Q("select h.sh_no, h.sh_cucod, h.sh_cramt from salhead h join saldet d on d.sd_shid = h.sh_id where d.sd_pc = 'S2PC' order by h.sh_id desc").Rows(0)
+                   Dim bill = Steps.Q("select h.sh_no, h.sh_cucod, h.sh_cramt from salhead h join saldet d on d.sd_shid = h.sh_id where d.sd_pc = 'S2PC' order by h.sh_id desc").Rows(0)
                    Assert.Equal("C001", CStr(bill("sh_cucod")))
                    Assert.Equal(25.0, CDbl(bill("sh_cramt")))
                    Assert.Equal("25", Screens.Scalar("select le_amt from ledger where le_vtyp = '02' and le_rn = '" & CStr(bill("sh_no")) & "' and le_cod = 'C001' and le_tc = '1'"))
@@ -502,7 +502,7 @@ Public Class SalesJobTests
     <Fact>
     Public Sub A_POS_card_sale_is_saved_with_its_card_payment()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    Product("S2PD", 30, 30)
                    Dim p = PosOf(m, "S2PD")
                    p.BtnPayCard.PerformClick()
@@ -534,7 +534,7 @@ Public Class SalesJobTests
     <Fact>
     Public Sub A_quotation_is_cancelled_from_its_cancel_panel()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    Product("S2QC", 15, 10)
                    Dim b As New ClassBilling With {.Brcod = "HO", .Crcode = "C001", .Rc = "R01", .Tot = 30, .Netamt = 30, .BillDate = m_Date,
                                                    .Orddet = "<NewDataSet><Table><TRD_PC>S2QC</TRD_PC><TRD_QTY>2</TRD_QTY><TRD_BUN>1</TRD_BUN><TRD_SRT>15</TRD_SRT></Table></NewDataSet>", .AddLessDet = ""}
@@ -561,7 +561,7 @@ Public Class SalesJobTests
     <Fact>
     Public Sub A_sales_return_is_cancelled_and_its_stock_leaves_again()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    Product("S2RC", 8, 20)
                    Dim r As New ClassBilling With {.Billtype = 1, .Brcod = "HO", .Crcode = "C001", .Rc = "R01", .Tot = 16, .Netamt = 16, .BillDate = m_Date, .Refdt = Format(m_Date, "yyyy-MM-dd"),
                                                    .Orddet = "<NewDataSet><Table><TRD_PC>S2RC</TRD_PC><TRD_QTY>2</TRD_QTY><TRD_BUN>1</TRD_BUN><TRD_SRT>8</TRD_SRT></Table></NewDataSet>"}
@@ -591,7 +591,7 @@ Public Class SalesJobTests
     <Fact>
     Public Sub Billing_warns_of_a_billed_order_number_and_finds_a_customer_by_mobile()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    Product("S2LP", 10, 20)
                    Dim no = BillFor("S2LP", "S2ORD7", "S2 WALKIN", "5550172")
                    Dim Srv As New DBService.DBService With {.Url = m_URL}
@@ -612,9 +612,9 @@ Public Class SalesJobTests
     <Fact>
     Public Sub Billing_shows_a_products_sales_movement_and_the_customers_outstanding_bills()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    Product("S2MV", 10, 20)
-                   T2.Account("S2MVC", "S2 MOVEMENT CUSTOMER", "SD")
+                   Steps.Account("S2MVC", "S2 MOVEMENT CUSTOMER", "SD")
                    Dim no = BillFor("S2MV", "", "", "", "S2MVC")
                    m.BillingToolStripMenuItem.PerformClick()
                    Dim b = m.MdiChildren.OfType(Of Billing)().Last()
@@ -647,7 +647,7 @@ Public Class SalesJobTests
     <Fact>
     Public Sub POS_pays_out_a_sales_return_once()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    Product("S2SP", 6, 20)
                    Dim r As New ClassBilling With {.Billtype = 1, .Brcod = "HO", .Crcode = "C001", .Rc = "R01", .Tot = 12, .Netamt = 12, .BillDate = m_Date, .Refdt = Format(m_Date, "yyyy-MM-dd"),
                                                    .Orddet = "<NewDataSet><Table><TRD_PC>S2SP</TRD_PC><TRD_QTY>2</TRD_QTY><TRD_BUN>1</TRD_BUN><TRD_SRT>6</TRD_SRT></Table></NewDataSet>"}
@@ -675,7 +675,7 @@ Public Class SalesJobTests
     <Fact>
     Public Sub A_bill_copy_keeps_its_QR_image_when_the_setting_asks_for_one()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    Product("S2QR", 10, 20)
                    Dim no = BillFor("S2QR", "", "", "")
                    Dim Srv As New DBService.DBService With {.Url = m_URL}
@@ -700,7 +700,7 @@ Public Class SalesJobTests
     <Fact>
     Public Sub Billing_recalls_an_indent_and_shows_the_rates_the_customer_was_billed_at()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    Product("S2CR", 10, 20)
                    Dim no = BillFor("S2CR", "", "", "")
                    Dim Srv As New DBService.DBService With {.Url = m_URL}

@@ -5,7 +5,7 @@ Imports allaNia
 Public Class SalesReturnTests
     ''' <summary>Product code at rate with qty in stock at HO, sold to the sales account S3SALES.</summary>
     Private Shared Sub Product(code As String, rate As Double, qty As Double)
-        T2.Account("S3SALES", "S3 SALES ACCOUNT", "SA")
+        Steps.Account("S3SALES", "S3 SALES ACCOUNT", "SA")
         Dim Srv As New DBService.DBService With {.Url = m_URL}
         For Each s In {"insert into promas (pm_cod, pm_nm, pm_un, pm_srt, pm_mrp, pm_saaccod) select '" & code & "', 'ITEM " & code & "', 1, " & rate & ", " & rate & ", 'S3SALES' where not exists (select 1 from promas where pm_cod = '" & code & "')",
                        "insert into stomas (st_cod, st_pmid, st_brcod, st_qty, st_nrt, st_srt, st_mrp) select '" & code & "', pm_id, 'HO', " & qty & ", " & rate / 2 & ", " & rate & ", " & rate & " from promas where pm_cod = '" & code & "' and not exists (select 1 from stomas where st_cod = '" & code & "')"}
@@ -55,7 +55,7 @@ Public Class SalesReturnTests
     <Fact>
     Public Sub A_delivery_note_is_returned_and_its_stock_comes_back()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    Product("S3DR", 12, 20)
                    Dim was = Stock("S3DR")
                    Dim no = DcNote("S3DR", 12, 3)
@@ -70,7 +70,7 @@ Public Class SalesReturnTests
                    f.BtnPexit.PerformClick()
                    Assert.Equal("S3DR", f.KtFlex1.TextMatrix(1, 1))
                    ' Two of the three come back.
-                   T2.Cell(f.KtFlex1, 1, 3, "2")
+                   Steps.Cell(f.KtFlex1, 1, 3, "2")
                    f.BtnPrint.PerformClick()
                    Dim pdf = Printed()
                    Assert.Contains("S3DR", pdf)
@@ -84,7 +84,7 @@ Public Class SalesReturnTests
     <Fact>
     Public Sub A_delivery_note_return_without_a_customer_is_refused()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    Dim before = Screens.Scalar("select count(*) from dcrethead")
                    Dim f = Screens.OpenFrom(Of DCReturn)(m.DCReturnToolStripMenuItem)
                    f.TxtRc.Text = "R01"
@@ -98,7 +98,7 @@ Public Class SalesReturnTests
     <Fact>
     Public Sub A_bill_is_loaded_edited_and_saved_again()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    Product("S3BE", 10, 50)
                    Dim was = Stock("S3BE")
                    Dim bill As New ClassBilling With {.Billtype = 0, .Brcod = "HO", .Crcode = "C001", .Rc = "R01", .Tot = 20, .Netamt = 20, .BillDate = m_Date,
@@ -112,8 +112,8 @@ Public Class SalesReturnTests
                    Assert.Equal("S3BE", f.KtFlex1.TextMatrix(1, 1))
                    Assert.Equal(2.0, Val(f.KtFlex1.TextMatrix(1, 3)))
                    ' The line's code is entered again (its stock is shown), then the new qty.
-                   T2.Cell(f.KtFlex1, 1, 1, "S3BE")
-                   T2.Cell(f.KtFlex1, 1, 3, "5")
+                   Steps.Cell(f.KtFlex1, 1, 1, "S3BE")
+                   Steps.Cell(f.KtFlex1, 1, 3, "5")
                    Ui.CloseModalForms = True
                    Try
                        f.BtnPrint.PerformClick()
@@ -130,7 +130,7 @@ Public Class SalesReturnTests
     <Fact>
     Public Sub An_unknown_bill_number_is_not_loaded_for_edit()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    Dim f = Screens.OpenFrom(Of BillEdit)(m.BillEditToolStripMenuItem)
                    Assert.True(TypeIn(f.TxtBillno, "S3NOBILL"))
                    Assert.Equal("", Trim(f.KtFlex1.TextMatrix(1, 1)))
@@ -145,7 +145,7 @@ Public Class SalesReturnTests
         c.TxtRc.Text = "R01"
         c.txtorderno.Text = no
         c.BtnSrt.PerformClick()
-        T2.Cell(c.KtFlex1, 1, 3, CStr(qty))
+        Steps.Cell(c.KtFlex1, 1, 3, CStr(qty))
         Ui.CloseModalForms = True
         Try
             c.BtnPrint.PerformClick()
@@ -157,7 +157,7 @@ Public Class SalesReturnTests
     <Fact>
     Public Sub A_sales_return_is_tied_to_its_bill_so_the_bill_is_not_returned_twice()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    Product("S3SB", 10, 20)
                    Dim b As New ClassBilling With {.Billtype = 0, .Brcod = "HO", .Crcode = "C001", .Rc = "R01", .Tot = 30, .Netamt = 30, .BillDate = m_Date,
                                                    .Orddet = "<NewDataSet><Table><TRD_PC>S3SB</TRD_PC><TRD_QTY>3</TRD_QTY><TRD_BUN>1</TRD_BUN><TRD_SRT>10</TRD_SRT></Table></NewDataSet>",

@@ -5,7 +5,7 @@ Imports allaNia
 Public Class ScreenExitTests
     ''' <summary>Product code at rate, sold to X7SALES, with one stock batch at HO for each rate given.</summary>
     Private Shared Sub Product(code As String, rate As Double, ParamArray batchRates() As Double)
-        T2.Account("X7SALES", "X7 SALES ACCOUNT", "SA")
+        Steps.Account("X7SALES", "X7 SALES ACCOUNT", "SA")
         Exec("insert into promas (pm_cod, pm_nm, pm_un, pm_srt, pm_mrp, pm_saaccod) select '" & code & "', 'ITEM " & code & "', 1, " & rate & ", " & rate & ", 'X7SALES' where not exists (select 1 from promas where pm_cod = '" & code & "')")
         If CInt(Q("select count(*) from stomas where st_cod = '" & code & "'").Rows(0)(0)) > 0 Then Return
         For Each r In batchRates
@@ -75,14 +75,14 @@ Public Class ScreenExitTests
     <Fact>
     Public Sub A_saved_quotation_s_screen_closes()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    Product("X7QT", 15, 15)
                    Dim errors = Ui.Errors.Count
                    Dim q = OpenFrom(Of QUOTE)(m.QuotationToolStripMenuItem)
                    TypeIn(q.TxtRc, "R01")
                    TypeIn(q.TxtCrCode, "C001")
-                   T2.Cell(q.KtFlex1, 1, 1, "X7QT")
-                   T2.Cell(q.KtFlex1, 1, 3, "2")
+                   Steps.Cell(q.KtFlex1, 1, 1, "X7QT")
+                   Steps.Cell(q.KtFlex1, 1, 3, "2")
                    Answered(Sub() Click(q.BtnPrint))
                    Assert.Equal("30", Scalar("select h.sh_amt from quothead h join quotdet d on d.sd_shid = h.sh_id where d.sd_pc = 'X7QT' order by h.sh_id desc"))
                    Ui.AnswerYes = True
@@ -99,7 +99,7 @@ Public Class ScreenExitTests
     <Fact>
     Public Sub POS_Billing_closes_with_Close_and_with_Escape()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    Ui.AnswerYes = True
                    Try
                        Dim p = OpenFrom(Of POSNEW)(m.POSBillingToolStripMenuItem)
@@ -129,7 +129,7 @@ Public Class ScreenExitTests
     <Fact>
     Public Sub A_POS_credit_bill_is_followed_by_a_cash_bill_which_Bill_Edit_opens()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    Product("X7CR", 25, 25)
                    Product("X7CA", 12, 12)
                    Dim p = OpenFrom(Of POSNEW)(m.POSBillingToolStripMenuItem)
@@ -161,7 +161,7 @@ Public Class ScreenExitTests
     <Fact>
     Public Sub After_a_recalled_bill_a_batch_is_picked_from_the_next_product_s_stock_list_with_F12()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    Product("X7HD", 9, 9)
                    Product("X7MR", 30, 30, 32)
                    Dim p = OpenFrom(Of POSNEW)(m.POSBillingToolStripMenuItem)
@@ -191,7 +191,7 @@ Public Class ScreenExitTests
     <Fact>
     Public Sub An_unknown_code_in_POS_is_left_with_Escape_and_corrected_through_the_search()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    Product("X7SR", 14, 14)
                    Dim p = OpenFrom(Of POSNEW)(m.POSBillingToolStripMenuItem)
                    Dim shown = 0
@@ -225,7 +225,7 @@ Public Class ScreenExitTests
     <Fact>
     Public Sub Product_Info_s_Show_lists_the_product_s_stock()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    Product("X7PI", 8, 8)
                    Dim f = OpenFrom(Of Pquery)(m.ProductInfoToolStripMenuItem)
                    TypeIn(f.txtcode, "X7PI")
@@ -257,7 +257,7 @@ Public Class ScreenExitTests
     <Fact>
     Public Sub A_production_of_two_lines_is_picked_from_their_stock_lists_with_Enter()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    Product("X7BAR", 0)
                    Product("X7RING", 0)
                    Product("X7CHAIN", 0)
@@ -273,10 +273,10 @@ Public Class ScreenExitTests
                    Dim line = 0
                    For Each code In {"X7RING", "X7CHAIN"}
                        line += 1
-                       T2.Cell(f.KtFlex1, line, 1, code)
-                       T2.Cell(f.KtFlex1, line, 8, "1")
+                       Steps.Cell(f.KtFlex1, line, 1, code)
+                       Steps.Cell(f.KtFlex1, line, 8, "1")
                        ' The quantity opens the stock list of the party's bar; Enter takes its row.
-                       T2.Cell(f.KtFlex1, line, 3, "2")
+                       Steps.Cell(f.KtFlex1, line, 3, "2")
                        Assert.True(f.DgStock.Visible)
                        Dim current = CLng(Val(f.DgStock.CurrentRow.Cells("ST_ID").Value))
                        Key(f.DgStock, Keys.Enter)
@@ -296,10 +296,10 @@ Public Class ScreenExitTests
     <Fact>
     Public Sub Ledger_Closing_runs_to_its_end_and_carries_the_balances_as_opening_entries()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    Dim op = Scalar("select coalesce(sy_op, 0) from sysc")
                    Try
-                       T2.PostJv(New Date(2001, 3, 20), "X7 CLOSING", "CASH", "70", "0", "BANK1", "0", "70")
+                       Steps.PostJv(New Date(2001, 3, 20), "X7 CLOSING", "CASH", "70", "0", "BANK1", "0", "70")
                        ' A bill of the closed days, with its line.
                        Exec("insert into salhead (sh_no, sh_brcod, sh_dt, sh_amt) values ('X7LC', 'HO', '2001-03-20', 10)",
                             "insert into saldet (sd_shid, sd_brcod, sd_no, sd_dt, sd_pc, sd_qty, sd_amt) select sh_id, 'HO', sh_no, sh_dt, 'X7QT', 1, 10 from salhead where sh_no = 'X7LC'")
@@ -331,7 +331,7 @@ Public Class ScreenExitTests
     <Fact>
     Public Sub An_unknown_account_in_a_voucher_grid_is_left_with_Escape_and_corrected_through_the_search()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    Dim f = OpenFrom(Of ContraXgrid)(m.Contravoucher)
                    f.Txtvou.Focus()
                    Dim vn = Val(f.Txtvou.Text)

@@ -20,8 +20,8 @@ Public Class ScreenLockTests
     <Fact>
     Public Sub POS_takes_a_batch_with_F12_from_the_second_product_s_batch_list()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
-                   T2.Account("X53SALES", "X53 SALES ACCOUNT", "SA")
+                   Dim m = Steps.Admin()
+                   Steps.Account("X53SALES", "X53 SALES ACCOUNT", "SA")
                    For Each p In {"X53PA", "X53PB"}
                        If Scalar("select count(*) from promas where pm_cod = '" & p & "'") = "0" Then
                            Exec("insert into promas (pm_cod, pm_nm, pm_un, pm_srt, pm_mrp, pm_saaccod) values ('" & p & "', 'ITEM " & p & "', 1, 10, 10, 'X53SALES')",
@@ -50,7 +50,7 @@ Public Class ScreenLockTests
     <Fact>
     Public Sub F3_in_GRN_Entry_s_order_number_lists_the_supplier_s_open_orders_and_a_pick_loads_one()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    Exec("insert into promas (pm_cod, pm_nm, pm_un) select 'X53PO', 'ITEM X53PO', 1 where not exists (select 1 from promas where pm_cod = 'X53PO')",
                         "insert into lpohead (bi_vno, bi_brcod, bi_dt, bi_sucod, bi_flg, bi_no) select coalesce(max(bi_vno), 0) + 1, 'HO', now(), 'S001', 'A', (coalesce(max(bi_vno), 0) + 1)::text from lpohead",
                         "insert into lpodet (bi_vno, bi_sno, bi_pmcod, bi_qty, bi_frq, bi_rt, bi_rqty) select max(bi_vno), 1, 'X53PO', 6, 0, 4, 0 from lpohead")
@@ -73,7 +73,7 @@ Public Class ScreenLockTests
     <Fact>
     Public Sub A_reopened_loyalty_type_keeps_a_changed_percent_and_a_line_added()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    Try
                        Dim f = OpenFrom(Of LoyaltyType)(m.LoyaltyTypesToolStripMenuItem)
                        TypeIn(f.TxtCode, "")
@@ -101,9 +101,9 @@ Public Class ScreenLockTests
     <Fact>
     Public Sub A_debit_note_s_code_picked_through_the_search_on_line_2_takes_its_amount_on_line_2()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
-                   T2.Account("X53PU", "X53 PURCHASES", "PU")
-                   T2.Account("X53PV", "X53 ZEBRA PURCHASES", "PU")
+                   Dim m = Steps.Admin()
+                   Steps.Account("X53PU", "X53 PURCHASES", "PU")
+                   Steps.Account("X53PV", "X53 ZEBRA PURCHASES", "PU")
                    Dim f = OpenFrom(Of DRNote)(m.DrNote)
                    f.TxtVou.Select()
                    Leave(f.TxtVou)
@@ -131,7 +131,7 @@ Public Class ScreenLockTests
     <Fact>
     Public Sub A_branch_picked_in_Branch_Transfer_s_search_is_kept_when_the_party_box_is_left_again()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    If Scalar("select count(*) from brmas where br_cod = 'X53B'") = "0" Then
                        Dim bm = OpenFrom(Of Brmas)(m.Branch_Master)
                        Assert.False(TypeIn(bm.txtcode, "X53B"))
@@ -181,7 +181,7 @@ Public Class ScreenLockTests
     <Fact>
     Public Sub A_wrong_number_in_Bill_Transfer_and_GRN_Cancel_is_told_once_and_Exit_leaves()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    Dim b = OpenFrom(Of Billcancel)(m.BillCancelToolStripMenuItem)
                    RefusedOnce(b.TxtBillno, "X58", "Bill not found", Nothing, b.btnexit)
                    Dim t = OpenFrom(Of Tfrcancel)(m.TransferCancelToolStripMenuItem)

@@ -26,7 +26,7 @@ Public Class SettingsAndLayoutTests
     <Fact>
     Public Sub Settings_saved_twice_keep_free_in_bill_the_lines_to_print_and_the_printer_path()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    Try
                        Dim f = OpenFrom(Of Settings)(m.Settings)
                        f.CmbFreeinBill.SelectedIndex = 1
@@ -52,7 +52,7 @@ Public Class SettingsAndLayoutTests
     <Fact>
     Public Sub A_loyalty_member_without_a_wedding_date_keeps_none()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    Try
                        Dim f = OpenFrom(Of LoyaltyMas)(m.LoyaltyMasterToolStripMenuItem)
                        Assert.False(TypeIn(f.TxtCode, "T49L1"))
@@ -74,7 +74,7 @@ Public Class SettingsAndLayoutTests
     <Fact>
     Public Sub Redeem_point_closes_by_Exit_after_an_unknown_member()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    Try
                        Dim f = OpenFrom(Of Redeem)(m.RedeemPointToolStripMenuItem)
                        Dim before = Ui.Messages.Count
@@ -93,7 +93,7 @@ Public Class SettingsAndLayoutTests
     <Fact>
     Public Sub A_fresh_debit_note_takes_its_first_code_on_the_first_line_and_totals_it_while_typed()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    Try
                        Dim f = OpenFrom(Of DRNote)(m.DrNote)
                        f.TxtVou.Select()
@@ -113,7 +113,7 @@ Public Class SettingsAndLayoutTests
     <Fact>
     Public Sub A_fresh_credit_note_takes_its_first_code_on_the_first_line_and_totals_it_while_typed()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    Try
                        Dim f = OpenFrom(Of CRNote)(m.Crnote)
                        f.TxtVou.Select()
@@ -133,7 +133,7 @@ Public Class SettingsAndLayoutTests
     <Fact>
     Public Sub Location_return_shows_the_date_it_saves()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    Try
                        Dim f = OpenFrom(Of LocReturn)(m.LocationIssueToolStripMenuItem1)
                        Assert.Equal(Format(f.DtpOrdt.Value, "dd/MM/yyyy"), f.DtpOrdt.Text)
@@ -146,7 +146,7 @@ Public Class SettingsAndLayoutTests
     <Fact>
     Public Sub The_sales_screens_boxes_and_buttons_each_take_a_click_at_their_middle()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    Try
                        Dim missed As New List(Of String)
                        For Each item In {m.QuotationToolStripMenuItem, m.BillEditToolStripMenuItem, m.BillingToolStripMenuItem, m.DCToInvoiceToolStripMenuItem, m.JobBillingToolStripMenuItem}
@@ -178,7 +178,7 @@ Public Class SettingsAndLayoutTests
     <Fact>
     Public Sub DC_to_invoice_s_pending_orders_show_their_Sel_column_and_close()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    Try
                        Dim f = OpenFrom(Of DCtoInv)(m.DCToInvoiceToolStripMenuItem)
                        TypeIn(f.TxtCrCode, "C001")
@@ -198,13 +198,13 @@ Public Class SettingsAndLayoutTests
     <Fact>
     Public Sub Rental_issue_shows_the_pack_text_F8_gives_the_line()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    Try
                        Exec("insert into promas (pm_cod, pm_nm, pm_un, pm_srt) select 'T49CHAIR', 'T49 CHAIR', 1, 10 where not exists (select 1 from promas where pm_cod = 'T49CHAIR')")
                        Exec("insert into stomas (st_cod, st_pmid, st_brcod, st_qty, st_nrt, st_srt, st_mrp, st_dt) select pm_cod, pm_id, 'HO', 7, 5, 10, 10, now() from promas where pm_cod = 'T49CHAIR' and not exists (select 1 from stomas where st_cod = 'T49CHAIR')")
                        Dim f = OpenFrom(Of RentIssue)(m.RentalIssueToolStripMenuItem)
-                       T2.Cell(f.KtFlex1, 1, 1, "T49CHAIR")
-                       T2.Cell(f.KtFlex1, 1, 3, "2")
+                       Steps.Cell(f.KtFlex1, 1, 1, "T49CHAIR")
+                       Steps.Cell(f.KtFlex1, 1, 3, "2")
                        Dim view = f.KtFlex1.Controls.OfType(Of DataGridView)().First()
                        f.KtFlex1.Row = 1
                        Key(view, Keys.F8)

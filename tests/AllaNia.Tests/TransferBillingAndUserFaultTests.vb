@@ -32,7 +32,7 @@ Public Class TransferBillingAndUserFaultTests
     <Fact>
     Public Sub Transfer_billing_shows_the_stock_of_a_product_code_entered()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    Exec("insert into promas (pm_cod, pm_nm, pm_un, pm_srt, pm_mrp) select 'H7TS', 'ITEM H7TS', 1, 10, 10 where not exists (select 1 from promas where pm_cod = 'H7TS')",
                         "insert into stomas (st_cod, st_pmid, st_brcod, st_qty, st_nrt, st_srt, st_mrp) select 'H7TS', pm_id, 'HO', 40, 5, 10, 10 from promas where pm_cod = 'H7TS' and not exists (select 1 from stomas where st_cod = 'H7TS')")
                    Dim f = Transfer(m)
@@ -57,7 +57,7 @@ Public Class TransferBillingAndUserFaultTests
     <Fact>
     Public Sub Escape_on_DC_Return_asks_once_whether_to_exit()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    Dim f = OpenFrom(Of DCReturn)(m.DCReturnToolStripMenuItem)
                    Dim asked = ExitQuestions()
                    Ui.AnswerYes = True
@@ -75,7 +75,7 @@ Public Class TransferBillingAndUserFaultTests
     <Fact>
     Public Sub A_user_stored_without_back_days_logs_in()
         Ui.Run(Sub()
-                   T2.Admin()
+                   Steps.Admin()
                    Exec("insert into tbluser (usr_scode, usr_susername, usr_spassword, usr_typ, usr_sbrcode, usr_backdays, usr_editrate, usr_editvoucher, usr_showcost) " &
                         "select 'H7', 'H7NOBACK', usr_spassword, 0, 'HO', null, 1, 1, 1 from tbluser where usr_susername = 'ADMIN' and not exists (select 1 from tbluser where usr_susername = 'H7NOBACK')")
                    Try

@@ -15,18 +15,18 @@ Public Class YearEndTests
     <Fact>
     Public Sub Closing_entries_take_the_income_and_expenses_and_the_closing_stock_to_profit_and_loss()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    Dim Sy = Rows("select sy_opcode, sy_clcode, sy_pnlcode from sysc")(0)
                    Dim Op = m_Sysc.OpCode, Cl = m_Sysc.ClCode, Pnl = m_Sysc.PnlCode, Clstk = m_Sysc.ClstkCal
                    Try
-                       T2.Account("YEINC", "YE INCOME", "SA")
-                       T2.Account("YEEXP", "YE EXPENSE", "PU")
-                       T2.Account("YEOPS", "YE OPENING STOCK", "CUA")
-                       T2.Account("YECLS", "YE CLOSING STOCK", "CUA")
-                       T2.Account("YEPNL", "YE PROFIT AND LOSS", "CAP")
+                       Steps.Account("YEINC", "YE INCOME", "SA")
+                       Steps.Account("YEEXP", "YE EXPENSE", "PU")
+                       Steps.Account("YEOPS", "YE OPENING STOCK", "CUA")
+                       Steps.Account("YECLS", "YE CLOSING STOCK", "CUA")
+                       Steps.Account("YEPNL", "YE PROFIT AND LOSS", "CAP")
                        Exec("insert into promas (pm_cod, pm_nm, pm_cc, pm_un, pm_prt) select 'YEST1', 'YE STOCK', 'YEC', 1, 4 where not exists (select 1 from promas where pm_cod = 'YEST1')")
                        Exec("insert into stomas (st_cod, st_pmid, st_brcod, st_qty, st_prt, st_dt) select pm_cod, pm_id, 'HO', 10, 4, '2001-03-01' from promas where pm_cod = 'YEST1' and not exists (select 1 from stomas where st_cod = 'YEST1')")
-                       T2.PostJv(New Date(2001, 3, 20), "YE CLOSING", "YEEXP", "200", "0", "YEOPS", "50", "0", "CASH", "250", "0", "YEINC", "0", "500")
+                       Steps.PostJv(New Date(2001, 3, 20), "YE CLOSING", "YEEXP", "200", "0", "YEOPS", "50", "0", "CASH", "250", "0", "YEINC", "0", "500")
                        Exec("update sysc set sy_opcode = 'YEOPS', sy_clcode = 'YECLS', sy_pnlcode = 'YEPNL'")
                        m_Sysc.OpCode = "YEOPS" : m_Sysc.ClCode = "YECLS" : m_Sysc.PnlCode = "YEPNL" : m_Sysc.ClstkCal = 1
                        ' What the three accounts hold before any closing entry: 250 to profit on the first run.
@@ -59,10 +59,10 @@ Public Class YearEndTests
     <Fact>
     Public Sub Ac_posting_pos_posts_a_bill_the_ledger_lacks_once()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    Dim No = "YE" & (DateTime.Now.Ticks Mod 100000000).ToString()
                    Try
-                       T2.Account("YESALES", "YE SALES", "SA")
+                       Steps.Account("YESALES", "YE SALES", "SA")
                        Exec("insert into promas (pm_cod, pm_nm, pm_un, pm_srt, pm_saaccod) select 'YEP1', 'YE PEN', 1, 10, 'YESALES' where not exists (select 1 from promas where pm_cod = 'YEP1')")
                        Exec("insert into salhead (sh_no, sh_brcod, sh_brid, sh_dt, sh_tc, sh_typ, sh_cucod, sh_amt, sh_disamt, sh_tax) select '" & No & "', 'HO', br_id, '2001-06-15', '50', 0, '', 100, 0, 5 from brmas where br_cod = 'HO'")
                        Exec("insert into saldet (sd_shid, sd_brcod, sd_no, sd_dt, sd_slno, sd_pc, sd_pmid, sd_qty, sd_srt, sd_amt, sd_disamt, sd_taxamt) select sh_id, 'HO', sh_no, sh_dt, 1, 'YEP1', (select pm_id from promas where pm_cod = 'YEP1'), 10, 10, 100, 0, 5 from salhead where sh_no = '" & No & "'")
@@ -94,7 +94,7 @@ Public Class YearEndTests
     <Fact>
     Public Sub Document_numbers_are_initialised_for_a_branch()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    Dim Old = Scalar("select coalesce(br_quot, 0) from brmas where br_cod = 'HO'")
                    Try
                        Dim f = OpenFrom(Of VoucherInit)(m.DocumentNoInitilizationToolStripMenuItem)
@@ -115,7 +115,7 @@ Public Class YearEndTests
     <Fact>
     Public Sub Backup_writes_the_databases_into_the_folder_given()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    Dim Dir = IO.Path.Combine(IO.Path.GetTempPath(), "ye-backup-" & Guid.NewGuid().ToString("N"))
                    IO.Directory.CreateDirectory(Dir)
                    Try
@@ -135,7 +135,7 @@ Public Class YearEndTests
     <Fact>
     Public Sub Backup_without_a_folder_is_not_taken()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    Try
                        Dim f = OpenFrom(Of Backup)(m.BackupToolStripMenuItem)
                        f.TxtPath.Text = ""
@@ -151,9 +151,9 @@ Public Class YearEndTests
     <Fact>
     Public Sub Group_patch_sets_each_accounts_main_group_from_the_top_of_its_groups()
         Ui.Run(Sub()
-                   Dim m = T2.Admin()
+                   Dim m = Steps.Admin()
                    Try
-                       T2.Account("GPDEB", "GP DEBTOR", "SD")
+                       Steps.Account("GPDEB", "GP DEBTOR", "SD")
                        Exec("update acmas set ac_maingc = '' where ac_cod = 'GPDEB'")
                        Dim f = OpenFrom(Of Patch)(m.PatchToolStripMenuItem)
                        Ui.Messages.Clear()

@@ -4,7 +4,7 @@ Imports allaNia
 ''' <summary>Small steps the voucher, book and statement tests share: a private field of a form read,
 ''' a grid cell typed and committed the way the KtFlex grid commits it, and a query through the
 ''' program's own client.</summary>
-Friend Module T2
+Friend Module Steps
     Private Const Flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance
 
     ''' <summary>A form's private field.</summary>
