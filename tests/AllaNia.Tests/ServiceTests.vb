@@ -49,7 +49,7 @@ Public Class ServiceTests
                    Assert.True(Back.AcExists)
                    Assert.Equal("TEST PARTY", Back.Acnm)
                    Assert.Equal("LANE 1", Back.Adad1.Trim())
-                   Assert.Equal(5000.0, CDbl(Back.Adcrllimit))
+                   Assert.Equal(5000.0, Back.Adcrllimit)
                    ' DeleteAcmas answers True when the service refuses (an account in use).
                    Assert.False(Fn.DeleteAcmas("T900", Srv))
                    Fn.GetAcmas("T900", Back, Srv)

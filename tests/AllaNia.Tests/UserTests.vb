@@ -183,7 +183,7 @@ Public Class UserTests
                        f.TxtBackdays.Text = "7"
                        Click(f.CmdSave)
                        Assert.Equal(7, CInt(Scalar("select sy_backdays from sysc")))
-                       Assert.Equal(7, CInt(m_Sysc.Backdays))
+                       Assert.Equal(7, m_Sysc.Backdays)
                    Finally
                        CloseAll()
                        If days IsNot Nothing Then
