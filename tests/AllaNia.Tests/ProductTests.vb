@@ -250,11 +250,11 @@ Public Class ProductTests
                        f.Cmbfields.SelectedIndex = 4
                        At(3, True)
                        Click(f.BtnPrint)
-                       Dim r0 = Rows("select b_status, b_f1, b_f2 from barcodeform where b_cod = 'T39L' and b_col = 1")
-                       Assert.Equal(1, r0.Count)
-                       Assert.Equal("Header", Trim(r0(0)("b_status")))
-                       Assert.Equal("[Bar Code]", Trim(r0(0)("b_f1")))
-                       Assert.Equal("[Rate]", Trim(r0(0)("b_f2")))
+                       Dim saved = Rows("select b_status, b_f1, b_f2 from barcodeform where b_cod = 'T39L' and b_col = 1")
+                       Assert.Equal(1, saved.Count)
+                       Assert.Equal("Header", Trim(saved(0)("b_status")))
+                       Assert.Equal("[Bar Code]", Trim(saved(0)("b_f1")))
+                       Assert.Equal("[Rate]", Trim(saved(0)("b_f2")))
                    Finally
                        CloseAll()
                    End Try

@@ -162,16 +162,16 @@ Public Class VoucherTests
                    For Each c In {"le_flg", "le_pc", "pr_nm", "ac_untyp", "le_rc", "le_acid", "le_prid", "le_rem"}
                        t.Columns.Add(c, GetType(String))
                    Next
-                   Dim v1 As New ClassAcmas, v2 As New ClassAcmas, br As New ClassBrmas
-                   Call New ClassAcmasFn().GetAcmas("T2V1", v1, Srv)
-                   Call New ClassAcmasFn().GetAcmas("CASH", v2, Srv)
+                   Dim party As New ClassAcmas, cash As New ClassAcmas, br As New ClassBrmas
+                   Call New ClassAcmasFn().GetAcmas("T2V1", party, Srv)
+                   Call New ClassAcmasFn().GetAcmas("CASH", cash, Srv)
                    Call New ClassBrmasFn().GetBrmas("HO", br, Srv)
-                   t.Rows.Add(1, "T2V1", v1.Acnm, "", "", 95, 0, New Date(2026, 11, 20), "", "", "", v1.AcUntyp, "", v1.Acid, 0, "")
-                   t.Rows.Add(2, "CASH", v2.Acnm, "", "", 0, 95, New Date(2026, 11, 20), "", "", "", v2.AcUntyp, "", v2.Acid, 0, "")
+                   t.Rows.Add(1, "T2V1", party.Acnm, "", "", 95, 0, New Date(2026, 11, 20), "", "", "", party.AcUntyp, "", party.Acid, 0, "")
+                   t.Rows.Add(2, "CASH", cash.Acnm, "", "", 0, 95, New Date(2026, 11, 20), "", "", "", cash.AcUntyp, "", cash.Acid, 0, "")
                    Dim w As New IO.StringWriter
                    t.WriteXml(w)
                    ' Saved as ReVoucher's save sends it.
-                   Call New ClassSVFn().AddRevou(New ClassSV With {.Brcod = "HO", .Brid = br.Brid, .Nar = "T2 DRILL", .Ledt = New Date(2026, 11, 20), .Lern = "", .Opcid = v1.Acid, .Vouno = vn, .Det = w.ToString(), .editdata = 0}, w.ToString(), Srv)
+                   Call New ClassSVFn().AddRevou(New ClassSV With {.Brcod = "HO", .Brid = br.Brid, .Nar = "T2 DRILL", .Ledt = New Date(2026, 11, 20), .Lern = "", .Opcid = party.Acid, .Vouno = vn, .Det = w.ToString(), .editdata = 0}, w.ToString(), Srv)
                    Dim f = OpenFrom(Of LedgerNew)(m.Ledger)
                    f.TxtCode.Text = "T2V1"
                    f.txtBc.Text = "HO"
