@@ -86,11 +86,11 @@ Partial Public Class BRPaymentvoucherZENNOMEX
         ' of the click.
         LblBillamt.Tag = Format(Date.ParseExact(Trim(RnullS(ColGrid.Rows(ColGrid.CurrentRow.Index).Cells("billdt").Value)), "dd/MM/yyyy", System.Globalization.CultureInfo.CurrentCulture), "yyyy-MM-dd")
         DbService1.Url = m_URL
-        Dim d1 As String
+        Dim UnadjXml As String
         ' Unadjusted receipts are fetched from a fixed start date up to the voucher date for this
         ' branch and party.
-        d1 = DbService1.GetUNADJRCT(m_Constring, "2000-01-01", Format(dtpdt.Value, "yyyy-MM-dd"), Trim(TxtBc.Text), Trim(Lblslno.Tag), "YOUR_SERVICE_USER", "YOUR_SERVICE_PASSWORD")
-        Advds = XMLToDataSet(d1, "")
+        UnadjXml = DbService1.GetUNADJRCT(m_Constring, "2000-01-01", Format(dtpdt.Value, "yyyy-MM-dd"), Trim(TxtBc.Text), Trim(Lblslno.Tag), "YOUR_SERVICE_USER", "YOUR_SERVICE_PASSWORD")
+        Advds = XMLToDataSet(UnadjXml, "")
         dvt = New DataTable
         dvt.Columns.Add(New DataColumn("Date", GetType(String)))
         dvt.Columns.Add(New DataColumn("VouNo", GetType(String)))

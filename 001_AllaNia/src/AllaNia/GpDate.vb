@@ -87,16 +87,16 @@ Public Class GpDate
         Dim tDtranstatement As New DataTable
         Dim LoopDate As Date
         Dim ColData As Boolean
-        Dim Val1, amt, bval1, val6 As Double
+        Dim RowCount, amt, sSale, Lcost As Double
         ' LoopDate holds the date being summed. ColData stays False until the first row, so
         ' nothing is flushed before any data is read.
         LoopDate = "01/01/1900"
-        Val1 = 0.0
+        RowCount = 0.0
         tSp = 0.0
         tSale = 0.0
         ColData = False
         sSp = 0.0
-        bval1 = 0.0
+        sSale = 0.0
         scost = 0.0
 
         tcost = 0.0
@@ -122,11 +122,11 @@ Public Class GpDate
                 Dim vper As Double
                 ' A zero divisor is replaced by 1. With sales 0 and cost 5 this gives -500. With
                 ' sales 200 and cost 150, GP% is (50/200)*100 = 25.00.
-                vper = (((bval1 - scost) / IIf(bval1 = 0, 1, bval1)) * 100)
+                vper = (((sSale - scost) / IIf(sSale = 0, 1, sSale)) * 100)
 
-                tDtranstatement.Rows.Add(Format(LoopDate, "dd/MM/yyyy"), TransformN(bval1, 12, m_IDecpos), TransformN(scost, 12, m_IDecpos), TransformN(sSp, 12, m_IDecpos), TransformN(vper, 6, 2), "")
+                tDtranstatement.Rows.Add(Format(LoopDate, "dd/MM/yyyy"), TransformN(sSale, 12, m_IDecpos), TransformN(scost, 12, m_IDecpos), TransformN(sSp, 12, m_IDecpos), TransformN(vper, 6, 2), "")
                 sSp = 0
-                bval1 = 0
+                sSale = 0
                 scost = 0
 
             End If
@@ -134,20 +134,20 @@ Public Class GpDate
             ColData = True
             amt = rnull(row("sd_amt"))
 
-            val6 = rnull(row("sd_lcost"))
+            Lcost = rnull(row("sd_lcost"))
 
             Dim per As Double
 
-            per = (((amt - val6) / IIf(amt = 0, 1, amt)) * 100)
+            per = (((amt - Lcost) / IIf(amt = 0, 1, amt)) * 100)
 
-            tTp = amt - val6
-            Val1 = Val1 + 1
-            bval1 = bval1 + amt
+            tTp = amt - Lcost
+            RowCount = RowCount + 1
+            sSale = sSale + amt
             sSp = sSp + tTp
             tSale = tSale + amt
             tSp = tSp + tTp
-            scost = scost + val6
-            tcost = tcost + val6
+            scost = scost + Lcost
+            tcost = tcost + Lcost
 
         Next
 
@@ -155,10 +155,10 @@ Public Class GpDate
 
 
         ' Flushes the last day's group. If no rows were returned, no day row is added.
-        p = (((bval1 - scost) / IIf(bval1 = 0, 1, bval1)) * 100)
+        p = (((sSale - scost) / IIf(sSale = 0, 1, sSale)) * 100)
 
         If ColData = True Then
-            tDtranstatement.Rows.Add(Format(LoopDate, "dd/MM/yyyy"), TransformN(bval1, 12, m_IDecpos), TransformN(scost, 12, m_IDecpos), TransformN(sSp, 12, m_IDecpos), TransformN(p, 6, 2), "")
+            tDtranstatement.Rows.Add(Format(LoopDate, "dd/MM/yyyy"), TransformN(sSale, 12, m_IDecpos), TransformN(scost, 12, m_IDecpos), TransformN(sSp, 12, m_IDecpos), TransformN(p, 6, 2), "")
         End If
 
         p = (((tSale - tcost) / IIf(tSale = 0, 1, tSale)) * 100)

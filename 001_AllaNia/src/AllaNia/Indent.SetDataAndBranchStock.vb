@@ -202,7 +202,7 @@ Partial Public Class Indent
         End Try
     End Sub
     Private Sub KtFlex1_KtValidate(ByVal sender As Object, ByVal e As System.EventArgs) Handles KtFlex1.KtValidate
-        Dim x1 As Double, x2 As Double, x3 As Double
+        Dim Lms3 As Double, Lms6 As Double, Lms12 As Double
         Dim sds As New DataSet
         If KtFlex1.Col = 1 Then
             Stid = 0
@@ -254,9 +254,9 @@ Partial Public Class Indent
                     Git = 0
                     Lms1 = 0
                     Lms2 = 0
-                    x1 = 0
-                    x2 = 0
-                    x3 = 0
+                    Lms3 = 0
+                    Lms6 = 0
+                    Lms12 = 0
 
                     Srv.Url = m_URL
                     sds = Srv.fvGetGit(m_InvConstring, ProData.CPM_COD, txtBranch.Text, "Galnerel_Kluster", "GIT_KEY_PLACEHOLDER")
@@ -284,9 +284,9 @@ Partial Public Class Indent
                     If sds.Tables(0).Rows.Count > 0 Then
                         Lms1 = rnull(sds.Tables(0).Rows(0)("lms1"))
                         Lms2 = rnull(sds.Tables(0).Rows(0)("lms2"))
-                        x1 = rnull(sds.Tables(0).Rows(0)("lms3"))
-                        x2 = rnull(sds.Tables(0).Rows(0)("lms6"))
-                        x3 = rnull(sds.Tables(0).Rows(0)("lms12"))
+                        Lms3 = rnull(sds.Tables(0).Rows(0)("lms3"))
+                        Lms6 = rnull(sds.Tables(0).Rows(0)("lms6"))
+                        Lms12 = rnull(sds.Tables(0).Rows(0)("lms12"))
                         KtFlex1.TextMatrix(KtFlex1.Row, 11) = Trim(TransformN(rnull(sds.Tables(0).Rows(0)("CMS")), 10, 0, True, ""))
                     End If
                     ' Without a GIT row, Git is set to zero and not left at the earlier value.
@@ -313,9 +313,9 @@ Partial Public Class Indent
                                       ProData.CPM_UN), 10, 0, True, ""))
                     KtFlex1.TextMatrix(KtFlex1.Row, 12) = Trim(TransformN(Lms1, 10, 0, True, ""))
                     KtFlex1.TextMatrix(KtFlex1.Row, 13) = Trim(TransformN(Lms2, 10, 0, True, ""))
-                    KtFlex1.TextMatrix(KtFlex1.Row, 14) = Trim(TransformN(x1, 10, 0, True, ""))
-                    KtFlex1.TextMatrix(KtFlex1.Row, 15) = Trim(TransformN(x2, 10, 0, True, ""))
-                    KtFlex1.TextMatrix(KtFlex1.Row, 16) = Trim(TransformN(x3, 10, 0, True, ""))
+                    KtFlex1.TextMatrix(KtFlex1.Row, 14) = Trim(TransformN(Lms3, 10, 0, True, ""))
+                    KtFlex1.TextMatrix(KtFlex1.Row, 15) = Trim(TransformN(Lms6, 10, 0, True, ""))
+                    KtFlex1.TextMatrix(KtFlex1.Row, 16) = Trim(TransformN(Lms12, 10, 0, True, ""))
                     KtFlex1.TextMatrix(KtFlex1.Row, 6) = Trim(TransformN(Git, 10, 0, True, ""))
                 End If
 

@@ -709,7 +709,7 @@ L0:
             End If
         Next
     End Sub
-    Public Function ToWords(ByVal num1 As Double) As String
+    Public Function ToWords(ByVal Amount As Double) As String
         Dim Units() As String
         Dim Tens() As String
         Dim WKarg As String
@@ -717,7 +717,7 @@ L0:
         Dim WPaise As Double
         Dim crore, Lakhs, Thousand, hun As Long
         Dim Temp As Double
-        If num1 > 9999999 Then
+        If Amount > 9999999 Then
             ToWords = ""
             Exit Function
         End If
@@ -761,8 +761,8 @@ L0:
 
         '== Process the argument.
         WKarg = ""
-        Temp = Int(num1)
-        WPaise = num1 - Temp
+        Temp = Int(Amount)
+        WPaise = Amount - Temp
         WCrore = Temp / 100000
         crore = (WCrore - Int(WCrore)) * 100000
         WCrore = Int(WCrore)

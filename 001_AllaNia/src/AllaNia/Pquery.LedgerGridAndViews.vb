@@ -174,9 +174,9 @@ Partial Public Class Pquery
         MyRpt.SetDataSource(Mydt1)
         MyRpt.SetParameterValue("Firmnm", Trim(m_sFirm))
         MyRpt.SetParameterValue("Firmadd", Trim(m_sFirmAdd))
-        Dim str1 As String
-        str1 = "1=1"
-        MyRpt.RecordSelectionFormula = str1
+        Dim SelFormula As String
+        SelFormula = "1=1"
+        MyRpt.RecordSelectionFormula = SelFormula
         Rpt_View.CrptV.ReportSource = MyRpt
         Rpt_View.Show()
     End Sub

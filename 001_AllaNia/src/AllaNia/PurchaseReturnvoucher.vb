@@ -148,17 +148,17 @@ Public Class PurchaseReturnvoucher
     ''' 3 in row order. Errors are not caught here and fall to the caller's Try.
     ''' </summary>
     Private Sub GETCHART(ByVal id As Double, ByVal Dtf As String, ByVal Dtt As String)
-        Dim temp1 As New DataTable
+        Dim ChartDt As New DataTable
         Dim i As Integer = 1
         Dim datapoint As DataVisualization.Charting.DataPoint
 
         DbService1.Url = m_URL
         Dim ds As DataSet = DbService1.fvGetCHART(m_Constring, id, Dtf, Dtt, "<service-user>", "<service-password>")
-        temp1 = ds.Tables(0)
+        ChartDt = ds.Tables(0)
         datapoint = New DataVisualization.Charting.DataPoint()
         Chart.Series.Clear()
         Chart.Series.Add("Balance")
-        For Each Row As DataRow In temp1.Rows
+        For Each Row As DataRow In ChartDt.Rows
             datapoint = New DataVisualization.Charting.DataPoint()
             datapoint.SetValueXY(i, rnull(Row("amt")))
             ' Each row also adds an empty series whose name serves as the legend label. Chart
