@@ -93,7 +93,7 @@ Partial Public Class BRMDRVOUXgrid
 
     Private Sub BtnAdv_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BtnAdv.Click
         Dim dt As New DataTable, AdvDt As New DataTable, dc As DataColumn
-        Dim Ds As DataSet, Value As String, TotBAmt As Double
+        Dim Ds As DataSet, UnadjXml As String, TotBAmt As Double
         ' The bill grid stays disabled while the advance panel is open; the exit and save buttons
         ' enable it again.
         If ColGrid.CurrentRow Is Nothing Then Exit Sub
@@ -108,8 +108,8 @@ Partial Public Class BRMDRVOUXgrid
         DbService1.Url = m_URL
         ' This fetches unadjusted receipts from 2000-01-01 up to the voucher date, for this branch
         ' and the Lblslno tag.
-        Value = DbService1.GetUNADJRCT(m_Constring, "2000-01-01", Format(dtpdt.Value, "yyyy-MM-dd"), Trim(TxtBc.Text), Trim(Lblslno.Tag), "SERVICE_USER", "SERVICE_PASSWORD")
-        Ds = XMLToDataSet(Value, "")
+        UnadjXml = DbService1.GetUNADJRCT(m_Constring, "2000-01-01", Format(dtpdt.Value, "yyyy-MM-dd"), Trim(TxtBc.Text), Trim(Lblslno.Tag), "SERVICE_USER", "SERVICE_PASSWORD")
+        Ds = XMLToDataSet(UnadjXml, "")
         dt = New DataTable
         dt.Columns.Add(New DataColumn("Date", GetType(String)))
         dt.Columns.Add(New DataColumn("VouNo", GetType(String)))

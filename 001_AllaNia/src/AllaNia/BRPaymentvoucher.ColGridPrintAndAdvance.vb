@@ -218,10 +218,10 @@ Partial Public Class BRPaymentvoucher
         LblBillamt.Text = (rnull(ColGrid.Rows(ColGrid.CurrentRow.Index).Cells("billamt").Value) - rnull(ColGrid.Rows(ColGrid.CurrentRow.Index).Cells("adjamt").Value)) - rnull(ColGrid.Rows(ColGrid.CurrentRow.Index).Cells("disamt").Value)
         LblBillamt.Text = TransformN(Val(LblBillamt.Text), 12, m_IDecpos, True, "")
         LblBillamt.Tag = Format(Date.ParseExact(Trim(RnullS(ColGrid.Rows(ColGrid.CurrentRow.Index).Cells("billdt").Value)), "dd/MM/yyyy", System.Globalization.CultureInfo.CurrentCulture), "yyyy-MM-dd")
-        Dim ss As String
+        Dim UnadjXml As String
         DbService1.Url = m_URL
-        ss = DbService1.GetUNADJRCT(m_Constring, "2000-01-01", Format(dtpdt.Value, "yyyy-MM-dd"), Trim(TxtBc.Text), Trim(Lblslno.Tag), "service_user", "YOUR_SERVICE_PASSWORD")
-        ds = XMLToDataSet(ss, "")
+        UnadjXml = DbService1.GetUNADJRCT(m_Constring, "2000-01-01", Format(dtpdt.Value, "yyyy-MM-dd"), Trim(TxtBc.Text), Trim(Lblslno.Tag), "service_user", "YOUR_SERVICE_PASSWORD")
+        ds = XMLToDataSet(UnadjXml, "")
         dup = New System.Data.DataTable
         dup.Columns.Add(New DataColumn("Date", GetType(System.String)))
         dup.Columns.Add(New DataColumn("VouNo", GetType(System.String)))

@@ -190,8 +190,8 @@ Partial Public Class ContraXgrid
 
         ' Fetches unadjusted receipts dated from 2000-01-01 up to the voucher date, for the branch
         ' in TxtBc and the party in Lblslno.Tag.
-        Dim result As String = DbService1.GetUNADJRCT(m_Constring, "2000-01-01", Format((dtpdt.Value), "yyyy-MM-dd"), Trim(TxtBc.Text), Trim(Lblslno.Tag), "ServiceUser", "YOUR_SERVICE_PASSWORD")
-        dstTEMP1 = XMLToDataSet(result, "")
+        Dim UnadjXml As String = DbService1.GetUNADJRCT(m_Constring, "2000-01-01", Format((dtpdt.Value), "yyyy-MM-dd"), Trim(TxtBc.Text), Trim(Lblslno.Tag), "ServiceUser", "YOUR_SERVICE_PASSWORD")
+        dstTEMP1 = XMLToDataSet(UnadjXml, "")
         DtTemp1 = New DataTable
         DtTemp1.Columns.Add(New DataColumn("Date", GetType(String)))
         DtTemp1.Columns.Add(New DataColumn("VouNo", GetType(String)))

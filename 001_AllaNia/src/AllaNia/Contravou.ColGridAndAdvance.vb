@@ -197,8 +197,8 @@ Namespace allaNia
 
             ' This fetches unadjusted receipts from 2000-01-01 up to the voucher date, for this
             ' branch and the account code held in Lblslno.Tag.
-            Dim str As String = DbService1.GetUNADJRCT(m_Constring, "2000-01-01", Format(dtpdt.Value, "yyyy-MM-dd"), Trim(TxtBc.Text), Trim(Lblslno.Tag), "ServiceUser", "SERVICE_PASSWORD_PLACEHOLDER")
-            dts = XMLToDataSet(str)
+            Dim UnadjXml As String = DbService1.GetUNADJRCT(m_Constring, "2000-01-01", Format(dtpdt.Value, "yyyy-MM-dd"), Trim(TxtBc.Text), Trim(Lblslno.Tag), "ServiceUser", "SERVICE_PASSWORD_PLACEHOLDER")
+            dts = XMLToDataSet(UnadjXml)
             DtGrid = New DataTable
             DtGrid.Columns.Add(New DataColumn("Date", GetType(String)))
 

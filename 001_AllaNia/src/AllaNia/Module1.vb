@@ -153,7 +153,7 @@ Module Module1
         Dim DT As New DataTable
         Dim svar As String = ""
         Dim Hstrs As Integer = 0
-        Dim str As Integer = 0
+        Dim GrpPos As Integer = 0
         Dim stemp As Integer = 0
         Dim m_Stringwriter As StringWriter = New StringWriter()
         Dim m_Stringwidth As Integer
@@ -172,8 +172,8 @@ Module Module1
                 Try
                     If Gridview1.Columns(M_dt.Columns(ik).ColumnName).Visible Then
                         m_Stringwidth = 0
-                        str = InStr(GrpString, "|" & Trim(M_dt.Columns(ik).ColumnName) & "-")
-                        If str > 0 Then
+                        GrpPos = InStr(GrpString, "|" & Trim(M_dt.Columns(ik).ColumnName) & "-")
+                        If GrpPos > 0 Then
                             Hstrs = Occurancecountofsubstring(GrpString, "|")
                             Dim MS As Object
                             MS = Split(GrpString, "|")
@@ -195,8 +195,8 @@ Module Module1
                         If column.Visible Then
                             m_Stringwidth = 0
                             svar = column.FieldName
-                            str = InStr(GrpString, "|" & Trim(svar) & "-")
-                            If str > 0 Then
+                            GrpPos = InStr(GrpString, "|" & Trim(svar) & "-")
+                            If GrpPos > 0 Then
                                 Hstrs = Occurancecountofsubstring(GrpString, "|")
                                 Dim MS As Object
                                 MS = Split(GrpString, "|")

@@ -173,8 +173,8 @@ Partial Public Class PDCOUT
         DbService1.Url = m_URL
         ' Unadjusted receipts are fetched from 2000-01-01 up to the voucher date for this TxtBc
         ' value and Lblslno.Tag.
-        Dim str As String = DbService1.GetUNADJRCT(m_Constring, "2000-01-01", Format(dtpdt.Value, "yyyy-MM-dd"), Trim(TxtBc.Text), Trim(Lblslno.Tag), "SERVICE_USER", "SERVICE_PASSWORD")
-        Dim ds As DataSet = XMLToDataSet(str, "")
+        Dim UnadjXml As String = DbService1.GetUNADJRCT(m_Constring, "2000-01-01", Format(dtpdt.Value, "yyyy-MM-dd"), Trim(TxtBc.Text), Trim(Lblslno.Tag), "SERVICE_USER", "SERVICE_PASSWORD")
+        Dim ds As DataSet = XMLToDataSet(UnadjXml, "")
         dtRasied = New DataTable
         dtRasied.Columns.Add(New DataColumn("Date",
                            GetType(String)))

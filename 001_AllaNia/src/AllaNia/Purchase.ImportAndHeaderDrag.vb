@@ -206,9 +206,9 @@ Partial Public Class Purchase
             End If
             KtFlex1.Focus()
         ElseIf e.keyCode = 46 And CmbType.SelectedIndex <> 1 Then
-            Dim aa As Boolean
-            aa = MsgBox("Delete Row", MsgBoxStyle.Information + MsgBoxStyle.OkCancel + MsgBoxStyle.DefaultButton2) = MsgBoxResult.Ok
-            If aa = True Then
+            Dim DeleteOk As Boolean
+            DeleteOk = MsgBox("Delete Row", MsgBoxStyle.Information + MsgBoxStyle.OkCancel + MsgBoxStyle.DefaultButton2) = MsgBoxResult.Ok
+            If DeleteOk = True Then
                 ' With only the header and one row left, a row is added first so the grid still
                 ' has an entry row after the removal.
                 If KtFlex1.Rows = 2 Then

@@ -125,8 +125,8 @@ Public Class UnAdjRct
         Try
             ' Dates go to the service as yyyy-MM-dd text, so the request does not depend on the user's
             ' date format. The branch is trimmed, but the account code is sent exactly as typed.
-            Dim St As String = DbService1.GetUNADJRCT(m_Constring, Format(MskDtf.Value, "yyyy-MM-dd"), Format(MskDtt.Value, "yyyy-MM-dd"), Trim(txtBc.Text), TxtCode.Text, "SERVICE_USER", "SERVICE_PASSWORD")
-            Ds = XMLToDataSet(St, "")
+            Dim UnadjXml As String = DbService1.GetUNADJRCT(m_Constring, Format(MskDtf.Value, "yyyy-MM-dd"), Format(MskDtt.Value, "yyyy-MM-dd"), Trim(txtBc.Text), TxtCode.Text, "SERVICE_USER", "SERVICE_PASSWORD")
+            Ds = XMLToDataSet(UnadjXml, "")
             ' If the reply holds no table, this throws inside the Try, and the grid stays cleared
             ' from the start of this method.
             Dt = Ds.Tables(0)
