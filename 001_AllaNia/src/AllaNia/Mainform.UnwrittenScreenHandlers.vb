@@ -1,6 +1,6 @@
-' The menu handlers below open screens that aren't written yet: no class of the name they create
-' exists in the program. They were moved here from the other Mainform pieces, lines unchanged; this
-' piece stays out of the build (a Compile Remove line in App.vbproj) until those screens exist.
+' The menu handlers below open screens that the program doesn't hold: no class of the name they
+' create exists, and no menu item or event is joined to them. They stand apart from the other Mainform
+' pieces, lines unchanged, and this piece is out of the build (a Compile Remove line in App.vbproj).
 Namespace allaNia
 Partial Public Class Mainform
     Inherits System.Windows.Forms.Form
