@@ -43,7 +43,7 @@ Public Class VoucherJobTests
     ''' Application.StartupPath &amp; "\Reports" (the tests' own output has a copy of its own).</summary>
     <Fact>
     Public Sub The_program_s_own_output_holds_the_payment_voucher_s_layouts()
-        Dim exe = IO.Path.GetFullPath(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../../001_AllaNia/src/bin/Debug/net48"))
+        Dim exe = IO.Path.GetFullPath(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../../src/bin/Debug/net48"))
         Assert.True(IO.File.Exists(IO.Path.Combine(exe, "allaNia.exe")), exe)
         Assert.Contains("CHEQUE1.RPT", IO.Directory.GetFiles(exe & "\Reports", "CHEQUE*.RPT").Select(Function(f) IO.Path.GetFileName(f)))
         Call New CrystalDecisions.CrystalReports.Engine.ReportDocument().Load(exe & "\Reports\payVOU.rpt")
