@@ -56,7 +56,7 @@ Partial Public Class BRMCRVOUXgrid
                 ' The voucher date must lie from m_Date minus (m_Backdays - 1) days up to m_Date,
                 ' both inclusive. With m_Backdays = 3, only m_Date and the two days before it
                 ' pass. A zero m_Backdays skips the check.
-                If CStr(Format(dtpdt.Value, "yyyyMMdd")) < CStr(Format(DateAdd(DateInterval.Day, (m_Backdays - 1) * -1, m_Date), "yyyyMMdd")) Or Format(dtpdt.Value, "yyyyMMdd") > CStr(Format(m_Date, "yyyyMMdd")) Then
+                If Format(dtpdt.Value, "yyyyMMdd") < Format(DateAdd(DateInterval.Day, (m_Backdays - 1) * -1, m_Date), "yyyyMMdd") Or Format(dtpdt.Value, "yyyyMMdd") > Format(m_Date, "yyyyMMdd") Then
                     MsgBox("Date out of range")
                     Exit Sub
                 End If

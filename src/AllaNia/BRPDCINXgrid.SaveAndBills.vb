@@ -175,7 +175,7 @@ Partial Public Class BRPDCINXgrid
                 ' The selected line's number, code, account id and branch id are kept in these
                 ' Tags while the allocation panel is open.
                 Lblslno.Text = CStr(Slno)
-                Lblslno.Tag = CStr(Code)
+                Lblslno.Tag = Code
                 LblCabank.Tag = Acid
                 TxtNar.Tag = brid
                 ClearColgrid()

@@ -44,7 +44,7 @@ Partial Public Class BrJVXgrid
                     If klp = False Then
                         ' Bill amount is rebuilt as paid plus discount. For example, hc_amt 300
                         ' and hc_dis 20 show 320, with Adjamt 300 and Disamt 20.
-                        RtcColDt.Rows.Add(CType(Rnulls(Drow("hc_bno")), String), Format((Drow("hc_bdt")), "dd/MM/yyyy"), rnull(Drow("hc_amt")) + rnull(Drow("hc_dis")), rnull(Drow("hc_amt")), rnull(Drow("hc_dis")), Rnulls(Drow("hc_BC")), rnull(Drow("hc_acid")), rnull(Drow("hc_brid")), rnull(Drow("hc_avn")), Rnulls(Drow("hc_avtyp")), rnull(Drow("hc_asn")), "2")
+                        RtcColDt.Rows.Add(Rnulls(Drow("hc_bno")), Format((Drow("hc_bdt")), "dd/MM/yyyy"), rnull(Drow("hc_amt")) + rnull(Drow("hc_dis")), rnull(Drow("hc_amt")), rnull(Drow("hc_dis")), Rnulls(Drow("hc_BC")), rnull(Drow("hc_acid")), rnull(Drow("hc_brid")), rnull(Drow("hc_avn")), Rnulls(Drow("hc_avtyp")), rnull(Drow("hc_asn")), "2")
                     End If
 
                 Next

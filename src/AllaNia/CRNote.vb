@@ -861,7 +861,7 @@ Nextrec:
         ' Escape is ignored in the ledger grid.
         If e.KeyCode = Keys.Escape Then Exit Sub
         Try
-            If DgvVehicle.CurrentCell.ColumnIndex = CInt(1) Then
+            If DgvVehicle.CurrentCell.ColumnIndex = 1 Then
 
                 If e.KeyCode = Keys.Escape Then
                     Exit Sub

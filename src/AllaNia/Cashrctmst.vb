@@ -929,9 +929,9 @@ Nextbill:
             Dtadj = Rctdatafn.GetRPTRctVouAdj(Val(Txtvouno.Text), "Ca", Srv)
 
             rgds.Load(Application.StartupPath & "\Reports\carct.rpt")
-            rgds.SetDataSource(DirectCast(Dt, DataTable))
+            rgds.SetDataSource(Dt)
             ' Subreport 0 gets the bill adjustments. The main report gets the voucher itself.
-            rgds.Subreports(0).SetDataSource(DirectCast(Dtadj, DataTable))
+            rgds.Subreports(0).SetDataSource(Dtadj)
             rgds.SetParameterValue("Mode", LblCustName.Text)
             rptvoucher.CrptV.ReportSource = rgds
             rptvoucher.Show()

@@ -251,7 +251,7 @@ Public Class ChequeRtn
     Private Sub GridView1_ShownEditor(ByVal sender As Object, ByVal e As EventArgs) Handles GridView1.ShownEditor
         Dim gv As DevExpress.XtraGrid.Views.Grid.GridView = TryCast(sender, DevExpress.XtraGrid.Views.Grid.GridView)
         If gv IsNot Nothing Then
-            Dim tb As DevExpress.XtraEditors.BaseEdit = TryCast(gv.ActiveEditor, DevExpress.XtraEditors.BaseEdit)
+            Dim tb As DevExpress.XtraEditors.BaseEdit = gv.ActiveEditor
             If tb IsNot Nothing Then
                 ' This attaches Editor_KeyDown to each in-place editor as it opens, so F3 and F4
                 ' pressed inside a cell reach the grid's key handling.

@@ -304,7 +304,7 @@ Partial Public Class DCtoInv
             ' Only rows with both an account code and a nonzero amount count toward the total.
             ' Every row's amount is still reformatted to Decpos places.
             If rnull(DgvAddLess.Item(2, Sno).Value) <> CDbl(0) And Len(Trim(RnullS(DgvAddLess.Item(0, Sno).Value))) <> 0 Then
-                Mamt = CDbl(rnull(DgvAddLess.Item(2, Sno).Value)) + Mamt
+                Mamt = rnull(DgvAddLess.Item(2, Sno).Value) + Mamt
             End If
             DgvAddLess.Item(2, Sno).Value = TransformN(rnull(DgvAddLess.Item(2, Sno).Value), 12, Decpos, True, "")
 

@@ -195,7 +195,7 @@ Public Class IntSta
             ' 59 days are charged when the from-date is earlier than that. If the from-date falls
             ' 20 days before the to-date, only 20 are charged.
             Dta = DateAdd(DateInterval.Day, Val(Txtnod.Text), CDate(dr.Item("bdate")))
-            If CDate(Dta) > Mskdtf.Value Then dta1 = Dta Else dta1 = Mskdtf.Value
+            If Dta > Mskdtf.Value Then dta1 = Dta Else dta1 = Mskdtf.Value
             nob = DateDiff(DateInterval.Day, dta1, MskDtt.Value)
             If nob <= 0 Then
                 GoTo L2

@@ -951,14 +951,14 @@ L0:
         Else
             If Not Zero Then
                 If m_Val <> 0 Then
-                    Ps = StrDup(CInt((Ln - (Dec + 2))), "#") + "0." + StrDup(Dec, "0")
+                    Ps = StrDup(Ln - (Dec + 2), "#") + "0." + StrDup(Dec, "0")
                     m_TranVal = Format(m_Val, Ps)
                 Else
                     Ps = "0." + StrDup(Dec, "0")
                     m_TranVal = Format(m_Val, Ps)
                 End If
             Else
-                Ps = StrDup(CInt((Ln - (Dec + 2))), "#") + "0." + StrDup(Dec, "0")
+                Ps = StrDup(Ln - (Dec + 2), "#") + "0." + StrDup(Dec, "0")
                 m_TranVal = Format(m_Val, Ps)
             End If
         End If

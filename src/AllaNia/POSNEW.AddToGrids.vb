@@ -295,7 +295,7 @@ exitLoop:
                     End If
                     Dt.Rows.Add(Dt.Rows.Count, Trim(TxtPc.Text), Trim(Replace(LblPc.Text, "'", "`")), TransformN(Qty, 10, m_Iqtypos, True), TransformN(rate, 10, m_IDecpos, True), TransformN(rnull(ProData.CPM_MRP), 10, m_IDecpos), TransformN(0, 10, m_IDecpos, True), TransformN(rnull(ProData.Cpm_Tps), 6, 2, True), TransformN(((rnull(rate) * Qty) / ProData.CPM_UN), 10, m_IDecpos, True), ProData.CPM_UN, 0, ProData.CPm_Inv, _
                                  0, 0, ProData.Cpm_Dept, ProData.CPM_NRT)
-                    addres = CDbl(rate * Qty) / ProData.CPM_UN
+                    addres = rate * Qty / ProData.CPM_UN
                 End If
                 Dt.AcceptChanges()
             End If

@@ -243,7 +243,7 @@ Partial Public Class POSNEW
             mWritePD80 = WritePD80(mdataArr1, 1)
             mdataArr = CType(mdataArr1, Byte)
         Else
-            bytArr(0) = CType(mdataArr, Byte)
+            bytArr(0) = mdataArr
             Mscomm1.Write(bytArr(0))
             mWritePD80 = Nothing
         End If

@@ -322,7 +322,7 @@ Partial Public Class RFP
 
         ' Net is add/less plus total minus discount plus tax, e.g. 10 + 500 - 20 + 45 = 535. Val
         ' reads only the leading number in each box.
-        LblNet.Text = TransformN((CDbl(Val(TxtAdd.Text)) + CDbl(Val(Lbltot.Text))) - CDbl(Val(lblDis.Text)) + CDbl(Val(LblTax.Text)), 12, m_IDecpos)
+        LblNet.Text = TransformN((Val(TxtAdd.Text) + Val(Lbltot.Text)) - Val(lblDis.Text) + Val(LblTax.Text), 12, m_IDecpos)
 
     End Sub
     Private Sub AddLess_Scatter()

@@ -225,7 +225,7 @@ Partial Public Class RentIssue
             fileLength = file.Length
             ' The limit is in decimal megabytes, e.g. 3,999,999 bytes gives 3.999999 and is
             ' uploaded, while 4,000,000 bytes is rejected.
-            fileSize = CDbl(file.Length / 1000000)
+            fileSize = file.Length / 1000000
             If fileSize < 4 Then
                 Dim fstream As System.IO.FileStream = New System.IO.FileStream(filename, System.IO.FileMode.Open, System.IO.FileAccess.Read)
                 Dim reader As System.IO.BinaryReader = New System.IO.BinaryReader(fstream)

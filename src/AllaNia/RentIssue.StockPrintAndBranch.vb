@@ -286,7 +286,7 @@ Partial Public Class RentIssue
         Dim Brnm1 As New DataTable
         Rdt = BilldataFn.RPT_TFRBILL(Billno, Brcod, Typ)
         cryRpt.Load(Application.StartupPath + "\Reports\rent.rpt")
-        cryRpt.SetDataSource(DirectCast(Rdt, DataTable))
+        cryRpt.SetDataSource(Rdt)
         cryRpt.SetParameterValue("cpy", Trim(Opt))
         cryRpt.SetParameterValue("HD", Trim(Hd))
         Rd.CrptV.ReportSource = cryRpt
@@ -305,7 +305,7 @@ Partial Public Class RentIssue
         Rdt = RentdataFn.RPT_RENTISSUE(Billno, Brcod, DbService1)
         ' The report file is read from the Reports folder under the application's startup path.
         cryRpt.Load(Application.StartupPath + "\Reports\rentISSUE.rpt")
-        cryRpt.SetDataSource(DirectCast(Rdt, DataTable))
+        cryRpt.SetDataSource(Rdt)
         cryRpt.SetParameterValue("FIRM", Trim(m_sFirm))
         Rd.CrptV.ReportSource = cryRpt
         Rd.Show()
