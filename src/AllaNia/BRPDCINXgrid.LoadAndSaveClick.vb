@@ -113,7 +113,7 @@ Partial Public Class BRPDCINXgrid
     Private Sub TxtCode_KeyDown(sender As Object, e As KeyEventArgs) Handles TxtCode.KeyDown
         Try
             ' 114 is Keys.F3, which opens the search.
-            If e.KeyCode = 114 Then
+            If e.KeyCode = Keys.F3 Then
                 m_SrchPDCINSET(TxtCode, "")
             End If
         Catch
@@ -166,7 +166,7 @@ Partial Public Class BRPDCINXgrid
 
     Private Sub TxtBc_KeyDown(sender As Object, e As KeyEventArgs) Handles TxtBc.KeyDown
         Try
-            If e.KeyCode = 114 Then
+            If e.KeyCode = Keys.F3 Then
                 m_SrchBranch(TxtBc, "")
             End If
 

@@ -22,7 +22,7 @@ Partial Public Class BRPDCinZENNOMEX
 
     Private Sub ReceiptVoucher_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         Try
-            If e.KeyCode = 13 Then
+            If e.KeyCode = Keys.Enter Then
                 ' Enter acts as Tab, except on buttons and grids, where it keeps its own meaning.
                 If TypeOf Me.ActiveControl Is System.Windows.Forms.Button Or TypeOf Me.ActiveControl Is System.Windows.Forms.DataGridView Or TypeOf Me.ActiveControl Is System.Windows.Forms.DataGrid Then
                     Exit Sub

@@ -68,7 +68,7 @@ Public Class BankMaster
 
     Private Sub Txtcod_KeyDown1(sender As Object, e As KeyEventArgs) Handles Txtcod.KeyDown
         ' Key code 114 is F3, which opens the bank search.
-        If e.KeyCode = 114 Then m_SrchBANK(Txtcod)
+        If e.KeyCode = Keys.F3 Then m_SrchBANK(Txtcod)
     End Sub
 
     Private Sub Txtcod_MouseUp(sender As Object, e As MouseEventArgs) Handles Txtcod.MouseUp

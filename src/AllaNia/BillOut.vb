@@ -71,7 +71,7 @@ Public Class BillOut
         End If
         ' 114 is Keys.F3. It opens the grid's find panel unless a code box has focus, where F3
         ' opens that box's own lookup.
-        If e.KeyCode = 114 Then
+        If e.KeyCode = Keys.F3 Then
             If (TxtCode.Focused = False And TxtGc.Focused = False And TxtRep.Focused = False) Then
                 GridView1.ShowFindPanel()
             End If
@@ -79,7 +79,7 @@ Public Class BillOut
     End Sub
 
     Private Sub TxtGc_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TxtGc.KeyDown
-        If e.KeyCode = 114 Then
+        If e.KeyCode = Keys.F3 Then
             M_SrchGroup(TxtGc)
         End If
     End Sub
@@ -305,7 +305,7 @@ Public Class BillOut
 
     Private Sub txtBc_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtBc.KeyDown
         Try
-            If e.KeyCode = 114 Then
+            If e.KeyCode = Keys.F3 Then
                 m_SrchBranch(txtBc, "")
             End If
         Catch ex As Exception
@@ -348,7 +348,7 @@ Public Class BillOut
     ''' </summary>
     Private Sub GridView1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles GridView1.KeyDown
         Try
-            If e.KeyCode = 13 Then
+            If e.KeyCode = Keys.Enter Then
                 If rnull(GridView1.GetRowCellValue(Crow, "s_vou")) = 0 Then
                     Exit Sub
                 End If
@@ -596,7 +596,7 @@ Public Class BillOut
     End Sub
 
     Private Sub TxtCode_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TxtCode.KeyDown
-        If e.KeyCode = 114 Then
+        If e.KeyCode = Keys.F3 Then
             ' The account lookup opens only when some text has been typed, and lists only accounts
             ' with AC_UNTYP 'SD'.
             If Len(Trim(TxtCode.Text)) <> 0 Then
@@ -628,7 +628,7 @@ Public Class BillOut
     End Sub
 
     Private Sub TxtRep_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TxtRep.KeyDown
-        If e.KeyCode = 114 Then
+        If e.KeyCode = Keys.F3 Then
             m_srchRepMas(TxtRep)
         End If
     End Sub

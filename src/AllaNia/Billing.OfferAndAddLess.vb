@@ -318,7 +318,7 @@ Partial Public Class Billing
 
     Private Sub DgvPack_KeyDown(sender As Object, e As KeyEventArgs) Handles DgvPack.KeyDown
         On Error Resume Next
-        If e.KeyCode = 13 Then  ''Enter Pressed
+        If e.KeyCode = Keys.Enter Then  ''Enter Pressed
             If DgvPack.CurrentRow Is Nothing Then Exit Sub
             ' The price is rewritten only when the chosen pack size differs from the line's
             ' current one. Column 26 is set either way.
@@ -436,7 +436,7 @@ Partial Public Class Billing
     Private Sub DgvAddLess_KeyDown(sender As Object, e As KeyEventArgs) Handles DgvAddLess.KeyDown
         On Error Resume Next
         ' 46 is the Delete key. Totals are recalculated only after the row is removed.
-        If e.KeyCode = 46 Then
+        If e.KeyCode = Keys.Delete Then
             If MsgBox("Delete Row", MsgBoxStyle.OkCancel + MsgBoxStyle.Information + MsgBoxStyle.DefaultButton2) = MsgBoxResult.Ok Then
                 DgvAddLess.Rows.Remove(DgvAddLess.CurrentRow)
                 Calc_Addlesstotal()
@@ -451,7 +451,7 @@ Partial Public Class Billing
                 End If
                 LblError.Text = ""
             End If
-        ElseIf e.KeyCode = 13 Then
+        ElseIf e.KeyCode = Keys.Enter Then
             If DgvAddLess.CurrentCell.ColumnIndex > 0 And DgvAddLess.CurrentCell.ColumnIndex < 3 Then
                 SendKeys.Send("{TAB}")
                 ' On the last row Enter does not move down, so UP is sent only when a row lies

@@ -1002,7 +1002,7 @@ NextBill:   Next
     Private Sub ColGrid_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ColGrid.KeyDown
         Try
             If ColGrid.Tag = "Y" Then Exit Sub
-            If e.KeyCode = 32 Then  ' space
+            If e.KeyCode = Keys.Space Then  ' space
                 If ColGrid.CurrentCell.ColumnIndex = 11 Then
                     If ColGrid.Rows(ColGrid.CurrentCell.RowIndex).Cells("Sel").Value = True Then
                         ColGrid.Rows(ColGrid.CurrentCell.RowIndex).Cells("Adjamt").Value = 0

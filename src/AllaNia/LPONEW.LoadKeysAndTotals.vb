@@ -139,7 +139,7 @@ Partial Public Class LPONEW
 
 
     Private Sub txtBranch_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtBranch.KeyDown
-        If e.KeyCode = 114 Then
+        If e.KeyCode = Keys.F3 Then
             Call ModuleSrch.m_SrchBranch(Me.txtBranch, "")
         End If
     End Sub
@@ -152,7 +152,7 @@ Partial Public Class LPONEW
         End If
     End Sub
     Private Sub txtSupCode_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtSupCode.KeyDown
-        If e.KeyCode = 114 Then
+        If e.KeyCode = Keys.F3 Then
             Call ModuleSrch.m_SrchAcmas(txtSupCode, "AC_UNTYP='SC'")
         End If
     End Sub

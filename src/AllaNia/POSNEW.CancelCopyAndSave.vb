@@ -239,7 +239,7 @@ Partial Public Class POSNEW
 
     Private Sub DgvPay_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DgvPay.KeyDown
         ' Enter is turned into Tab so it moves across the payment cells.
-        If e.KeyCode = 13 Then SendKeys.Send("{Tab}")
+        If e.KeyCode = Keys.Enter Then SendKeys.Send("{Tab}")
 
     End Sub
 

@@ -275,7 +275,7 @@ Partial Public Class TFRBilling
 
     Private Sub DgvPay_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles DgvPay.KeyDown
         ' Enter is turned into Tab so it moves across the payment cells.
-        If e.KeyCode = 13 Then SendKeys.Send("{Tab}")
+        If e.KeyCode = Keys.Enter Then SendKeys.Send("{Tab}")
 
     End Sub
 
@@ -424,7 +424,7 @@ LOOP_LEVEL1:
 
 
     Private Sub TxtSodqty_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TxtSodqty.KeyDown
-        If e.KeyCode = 38 Then
+        If e.KeyCode = Keys.Up Then
             DgvPay.Focus()
             Exit Sub
         End If
@@ -446,7 +446,7 @@ LOOP_LEVEL1:
 
     Private Sub TxtSodrate_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TxtSodrate.KeyDown
 
-        If e.KeyCode = 38 Then
+        If e.KeyCode = Keys.Up Then
             TxtSod.Tag = "Y"
             DgvPay.Focus()
             Exit Sub
@@ -543,7 +543,7 @@ LOOP_LEVEL1:
     End Sub
 
     Private Sub DgStock_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
-        If e.KeyCode = 123 Then
+        If e.KeyCode = Keys.F12 Then
             ' Key 123 is F12. It takes the stock id of the current row and adds it to the bill.
             Stid = rnull(DgStock.Rows(DgStock.CurrentRow.Index).Cells("st_id").Value)
             FraStock.Visible = False

@@ -172,7 +172,7 @@ Partial Public Class TFRBilling
 
     Private Sub TxtSodRateHd_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
         ' Key 38 is the Up arrow. It returns to the grid without being sent to cash paid.
-        If e.KeyCode = 38 Then
+        If e.KeyCode = Keys.Up Then
             TxtSodHd.Tag = "Y"
             DgvHd.Focus()
 
@@ -197,7 +197,7 @@ Partial Public Class TFRBilling
     End Sub
 
     Private Sub TxtSodQtyHd_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
-        If e.KeyCode = 38 Then
+        If e.KeyCode = Keys.Up Then
             DgvHd.Focus()
         End If
 
