@@ -290,7 +290,7 @@ Public Class Search_FrmNew
 
     Private Sub DgvSearch_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles DgvSearch.KeyPress
         Try
-            If e.KeyChar = Chr(8) Then
+            If e.KeyChar = ControlChars.Back Then
                 If Len(TxtSearch.Text) > 0 Then
                     TxtSearch.Text = Mid(TxtSearch.Text, 1, Len(TxtSearch.Text) - 1)
                 Else
