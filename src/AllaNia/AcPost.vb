@@ -24,7 +24,7 @@ Public Class AcPost
 
     Private Sub SpRct_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         ' KeyPreview is on, so a semicolon typed in any control is replaced with a null character.
-        If e.KeyChar = ";" Then e.KeyChar = Chr(0)
+        If e.KeyChar = ";" Then e.KeyChar = ControlChars.NullChar
     End Sub
 
     Private Sub SpRct_Load(sender As Object, e As EventArgs) Handles MyBase.Load

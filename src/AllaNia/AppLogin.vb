@@ -11,7 +11,7 @@ Public Class AppLogin
     Private BrdataFn As New ClassBrmasFn()
 
     Private Sub frmLogin_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles MyBase.KeyPress
-        If e.KeyChar = ";" Then e.KeyChar = Chr(0)
+        If e.KeyChar = ";" Then e.KeyChar = ControlChars.NullChar
     End Sub
 
     Private Sub AppLogin_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load

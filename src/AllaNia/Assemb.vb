@@ -773,7 +773,7 @@ eventexitsub:
     Private Sub SpRct_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
         ' Semicolons are dropped form-wide. TxtDet_KeyDown carries commas through ToArabic as ";".
         If e.KeyChar = ";" Then
-            e.KeyChar = Chr(0)
+            e.KeyChar = ControlChars.NullChar
         End If
     End Sub
     ''' <summary>

@@ -31,7 +31,7 @@ Partial Public Class BRMCRVOUXgrid
     End Sub
     Private Sub ReceiptVoucher_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles Me.KeyPress
         ' Semicolons are discarded from all typed input on the form.
-        If e.KeyChar = ";" Then e.KeyChar = Chr(0)
+        If e.KeyChar = ";" Then e.KeyChar = ControlChars.NullChar
     End Sub
     Private Sub AccMas_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try

@@ -57,7 +57,7 @@ Partial Public Class BRPDCIn
 
         ' Every ';' typed is discarded before it reaches the control.
         If e.KeyChar = ";" Then
-            e.KeyChar = Chr(0)
+            e.KeyChar = ControlChars.NullChar
         End If
 
     End Sub

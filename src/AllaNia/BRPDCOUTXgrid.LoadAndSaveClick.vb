@@ -34,7 +34,7 @@ Partial Public Class BRPDCOUTXgrid
 
     Private Sub ReceiptVoucher_KeyPress(sender As Object, e As KeyPressEventArgs) Handles Me.KeyPress
         ' A semicolon is replaced with Chr(0), which drops the keystroke.
-        If e.KeyChar = ";" Then e.KeyChar = Chr(0)
+        If e.KeyChar = ";" Then e.KeyChar = ControlChars.NullChar
     End Sub
 
     Private Sub AccMas_Load(sender As Object, e As EventArgs) Handles MyBase.Load

@@ -36,8 +36,8 @@ Partial Public Class BRPaymentvoucherZENNOMEX
     End Sub
 
     Private Sub ReceiptVoucher_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
-        ' Replacing the character with Chr(0) discards any typed semicolon.
-        If e.KeyChar = ";" Then e.KeyChar = Chr(0)
+        ' Replacing the character with NullChar discards any typed semicolon.
+        If e.KeyChar = ";" Then e.KeyChar = ControlChars.NullChar
     End Sub
 
 

@@ -32,8 +32,8 @@ Partial Public Class BRPayvouXgrid
     End Sub
     Private Sub ReceiptVoucher_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         If CStr(e.KeyChar) = ";" Then
-            ' Replacing the key with Chr(0) drops the semicolon from typed text.
-            e.KeyChar = Chr(0)
+            ' Replacing the key with NullChar drops the semicolon from typed text.
+            e.KeyChar = ControlChars.NullChar
         End If
     End Sub
     Private Sub AccMas_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load

@@ -40,7 +40,7 @@ Partial Public Class BRPdcOutZENNOMEX
         ' Replacing the character with Chr(0) discards the keystroke, so ";" never reaches a
         ' field.
         If CStr(e.KeyChar) = ";" Then
-            e.KeyChar = Chr(0)
+            e.KeyChar = ControlChars.NullChar
         End If
     End Sub
     Private Sub AccMas_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load

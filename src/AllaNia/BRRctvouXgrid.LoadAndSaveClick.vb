@@ -37,7 +37,7 @@ Partial Public Class BRRctvouXgrid
 
     Private Sub ReceiptVoucher_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         ' Semicolons are dropped from typed input.
-        If e.KeyChar = ";" Then e.KeyChar = Chr(0)
+        If e.KeyChar = ";" Then e.KeyChar = ControlChars.NullChar
     End Sub
 
     Private Sub AccMas_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load

@@ -24,7 +24,7 @@ Public Class BalanceTransfer
     End Sub
     Private Sub frmLogin_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles MyBase.KeyPress
         ' KeyPreview is on, so this blanks ';' typed into any control on the form.
-        If e.KeyChar = ";" Then e.KeyChar = Chr(0)
+        If e.KeyChar = ";" Then e.KeyChar = ControlChars.NullChar
     End Sub
     Private Sub frmLogin_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim DS As New DataSet

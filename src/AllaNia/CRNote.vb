@@ -61,7 +61,7 @@ Public Class CRNote
 
     Private Sub RctVou_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         ' With KeyPreview on, a semicolon never reaches any control on this form.
-        If e.KeyChar = ";" Then e.KeyChar = ChrW(0)
+        If e.KeyChar = ";" Then e.KeyChar = ControlChars.NullChar
     End Sub
 
     Private Sub txtcode_Validating(sender As Object, e As System.ComponentModel.CancelEventArgs) Handles txtcode.Validating

@@ -566,7 +566,7 @@ L0:
     End Sub
     Private Sub Purchase_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         ' KeyPreview is on, so this stops a semicolon from reaching any control on the form.
-        If e.KeyChar = ";" Then e.KeyChar = Chr(0)
+        If e.KeyChar = ";" Then e.KeyChar = ControlChars.NullChar
     End Sub
     ''' <summary>
     ''' Panel and grid sizes are derived from the screen's working area. With a height of 1040, the

@@ -18,7 +18,7 @@ Public Class ChangePswd
 
     Private Sub ChangePswd_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles MyBase.KeyPress
         ' ';' is kept out of passwords, as on the login screens.
-        If e.KeyChar = ";" Then e.KeyChar = Chr(0)
+        If e.KeyChar = ";" Then e.KeyChar = ControlChars.NullChar
     End Sub
 
     Private Sub ChangePswd_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load

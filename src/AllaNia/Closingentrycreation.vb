@@ -21,7 +21,7 @@ Public Class Closingentrycreation
 
     Private Sub frmLogin_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         ' KeyPreview is on, so this drops semicolons typed into any control on the form.
-        If e.KeyChar = ";" Then e.KeyChar = Chr(0)
+        If e.KeyChar = ";" Then e.KeyChar = ControlChars.NullChar
     End Sub
 
     Private Sub frmLogin_Load(sender As System.Object, e As System.EventArgs) Handles Me.Load

@@ -47,9 +47,9 @@ Partial Public Class ContraXgrid
     End Sub
 
     Private Sub ReceiptVoucher_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
-        ' The semicolon is replaced with Chr(0) so it is never typed into any control on the form.
+        ' The semicolon is replaced with NullChar so it is never typed into any control on the form.
         If e.KeyChar = ";" Then
-            e.KeyChar = Chr(0)
+            e.KeyChar = ControlChars.NullChar
         End If
     End Sub
 

@@ -105,7 +105,7 @@ Public Class FreeScheme
     End Sub
     Private Sub CompanyMaster_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         ' KeyPreview is on, so a ";" typed in any box is dropped here.
-        If e.KeyChar = ";" Then : e.KeyChar = Chr(0) : End If
+        If e.KeyChar = ";" Then : e.KeyChar = ControlChars.NullChar : End If
     End Sub
     Private Sub btnexit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Me.Close()

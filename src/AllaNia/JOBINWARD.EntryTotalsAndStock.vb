@@ -67,7 +67,7 @@ Partial Public Class JOBINWARD
     Private Sub SpRct_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         On Error Resume Next
         ' Semicolons are swallowed and never reach any field.
-        If e.KeyChar = ";" Then e.KeyChar = Chr(0)
+        If e.KeyChar = ";" Then e.KeyChar = ControlChars.NullChar
     End Sub
 
     Private Sub SpRct_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -325,7 +325,7 @@ Partial Public Class JOBINWARD
     Private Sub TxtPc_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TxtPc.KeyPress
         On Error Resume Next
         ' Single quotes are swallowed in the product code box.
-        If e.KeyChar = "'" Then e.KeyChar = Chr(0)
+        If e.KeyChar = "'" Then e.KeyChar = ControlChars.NullChar
     End Sub
 
 

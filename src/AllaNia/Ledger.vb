@@ -112,7 +112,7 @@ Public Class Ledger
     Private Sub SpRct_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
         ' KeyPreview sends every key through the form first, so a semicolon can never be typed
         ' into any field here.
-        If e.KeyChar = ";" Then e.KeyChar = Chr(0)
+        If e.KeyChar = ";" Then e.KeyChar = ControlChars.NullChar
     End Sub
     Public Shared Sub SetDoubleBuffered(ByVal control As Control)
         Dim type As Type = GetType(Control)

@@ -69,7 +69,7 @@ Public Class Opvoucher
     End Sub
     Private Sub ReceiptVoucher_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         ' Every semicolon typed anywhere on the form is discarded.
-        If e.KeyChar = ";" Then e.KeyChar = Chr(0)
+        If e.KeyChar = ";" Then e.KeyChar = ControlChars.NullChar
     End Sub
 
     Private Sub AccMas_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load

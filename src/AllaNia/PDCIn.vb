@@ -50,7 +50,7 @@ Partial Public Class PDCIn
     End Sub
 
     Private Sub PDCIn_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
-        If e.KeyChar = ";" Then e.KeyChar = Chr(0)
+        If e.KeyChar = ";" Then e.KeyChar = ControlChars.NullChar
     End Sub
 
     Private Sub PDCIn_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load

@@ -183,7 +183,7 @@ Partial Public Class POSOLD
         ' Apostrophes are dropped from the code box, just as the product name has them replaced
         ' with a backtick before it goes into the grid.
         If e.KeyChar = "'" Then
-            e.KeyChar = Chr(0)
+            e.KeyChar = ControlChars.NullChar
         End If
     End Sub
     Private Sub TxtPc_LostFocus(sender As System.Object, e As System.EventArgs)

@@ -139,7 +139,7 @@ Public Class ProInfo
 
     Private Sub SpMas_KeyPress(sender As Object, e As KeyPressEventArgs) Handles MyBase.KeyPress
         ' KeyPreview is True, so a typed semicolon is swallowed in every control on the form.
-        If CStr(e.KeyChar) = ";" Then e.KeyChar = Chr(0)
+        If CStr(e.KeyChar) = ";" Then e.KeyChar = ControlChars.NullChar
     End Sub
 
     Private Sub SpMas_Load(sender As Object, e As EventArgs) Handles MyBase.Load

@@ -150,7 +150,7 @@ Partial Public Class ProctMaster
         If e.KeyChar = ";" Then
             ' A typed semicolon is replaced with the null character, so it never reaches the
             ' field.
-            e.KeyChar = Chr(0)
+            e.KeyChar = ControlChars.NullChar
         End If
     End Sub
     Private Sub btnexit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnExit.Click

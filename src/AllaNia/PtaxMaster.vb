@@ -36,7 +36,7 @@ Public Class PtaxMaster
     ''' </summary>
     Private Sub frmTaxMaster_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
         If e.KeyChar = ";" Then
-            e.KeyChar = Chr(0)
+            e.KeyChar = ControlChars.NullChar
         End If
     End Sub
     ''' <summary>

@@ -82,10 +82,10 @@ Public Class ReVoucher
         End Try
     End Sub
     Private Sub ReceiptVoucher_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
-        ' Replacing the character with Chr(0) drops it, so a semicolon cannot be typed into any
+        ' Replacing the character with NullChar drops it, so a semicolon cannot be typed into any
         ' control on this form.
         If e.KeyChar = ";" Then
-            e.KeyChar = Chr(0)
+            e.KeyChar = ControlChars.NullChar
         End If
     End Sub
     Private Sub AccMas_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load

@@ -84,7 +84,7 @@ Public Class SEvoucher
         ' Replacing the character with Chr(0) drops it, so a semicolon cannot be typed into any
         ' control on this form.
         If e.KeyChar = ";" Then
-            e.KeyChar = Chr(0)
+            e.KeyChar = ControlChars.NullChar
         End If
     End Sub
     Private Sub AccMas_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load

@@ -59,7 +59,7 @@ Public Class Salesvoucher
 
     Private Sub ReceiptVoucher_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
         ' A semicolon can never be typed into any control on this form.
-        If e.KeyChar = ";" Then e.KeyChar = Microsoft.VisualBasic.ChrW(0)
+        If e.KeyChar = ";" Then e.KeyChar = ControlChars.NullChar
     End Sub
     Private Sub AccMas_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try

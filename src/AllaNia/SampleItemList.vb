@@ -98,9 +98,9 @@ Public Class SampleItemList
         End If
     End Sub
     Private Sub Cusmas_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
-        ' Setting KeyChar to Chr(0) drops the character, so a semicolon cannot be typed into any
+        ' Setting KeyChar to NullChar drops the character, so a semicolon cannot be typed into any
         ' control on this form.
-        If e.KeyChar = ";" Then e.KeyChar = Chr(0)
+        If e.KeyChar = ";" Then e.KeyChar = ControlChars.NullChar
     End Sub
 
     Private Sub BtnClose_Click(sender As Object, e As EventArgs) Handles BtnClose.Click

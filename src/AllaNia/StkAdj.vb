@@ -471,7 +471,7 @@ Public Class StkAdj
 
     Private Sub SPBill_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
         ' Semicolons are swallowed on every control because KeyPreview is on.
-        If e.KeyChar = ";" Then e.KeyChar = ChrW(0)
+        If e.KeyChar = ";" Then e.KeyChar = ControlChars.NullChar
     End Sub
 
     Private Sub SPBill_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load

@@ -447,7 +447,7 @@ code:
     End Sub
 
     Private Sub TxtPc_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
-        If e.KeyChar = "'" Then e.KeyChar = Chr(0)
+        If e.KeyChar = "'" Then e.KeyChar = ControlChars.NullChar
     End Sub
     Private Sub TxtPc_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
 
