@@ -253,7 +253,7 @@ Public Class ClassCLVouFn
     ''' Det is sent as its own argument alongside the serialized object. The object's Det property
     ''' is sent too, and nothing here makes the two match.
     ''' </summary>
-    Public Sub AddCLVou(ByVal tblDataObj As ClassCLVou, ByVal Det As String, ByVal Srv As DBService.DBService)
+    Public Function AddCLVou(ByVal tblDataObj As ClassCLVou, ByVal Det As String, ByVal Srv As DBService.DBService) As Boolean
         Dim xs As New XmlSerializer(GetType(ClassCLVou))
         Dim sw As New StringWriter
         xs.Serialize(sw, tblDataObj)
@@ -265,7 +265,8 @@ Public Class ClassCLVouFn
         If bOk = False Then
             MessageBox.Show("Not Saved")
         End If
-    End Sub
+        Return bOk
+    End Function
 
     ''' <summary>
     ''' Only le_dt, le_bc and br_nm from the first row go into Rctdata. The full row set is returned

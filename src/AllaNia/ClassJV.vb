@@ -22,7 +22,7 @@ End Class
 ''' </summary>
 Public Class ClassJVFn
 
-    Public Sub AddJv(ByVal tblDataObj As ClassJV, ByVal Det As String, ByVal Srv As DBService.DBService)
+    Public Function AddJv(ByVal tblDataObj As ClassJV, ByVal Det As String, ByVal Srv As DBService.DBService) As Boolean
         Try
             Dim Serializer As New XmlSerializer(GetType(ClassJV))
             Dim stbuilder As New System.IO.StringWriter()
@@ -34,10 +34,11 @@ Public Class ClassJVFn
             If blnCheck = False Then
                 MessageBox.Show("Not Saved")
             End If
+            Return blnCheck
         Catch
             Throw
         End Try
-    End Sub
+    End Function
 
     Function Get_Vou(ByVal Srv As DBService.DBService) As Double
         Dim vouno As Double
@@ -63,7 +64,7 @@ Public Class ClassJVFn
         End Try
     End Sub
 
-    Public Sub AddMJV(ByVal tblDataObj As ClassJV, ByVal Det As String, ByVal Srv As DBService.DBService)
+    Public Function AddMJV(ByVal tblDataObj As ClassJV, ByVal Det As String, ByVal Srv As DBService.DBService) As Boolean
         Try
             Dim Serializer As New XmlSerializer(GetType(ClassJV))
             Dim stbuilder As New System.IO.StringWriter()
@@ -75,10 +76,11 @@ Public Class ClassJVFn
             If blnCheck = False Then
                 MessageBox.Show("Not Saved")
             End If
+            Return blnCheck
         Catch
             Throw
         End Try
-    End Sub
+    End Function
 
     Function Get_MVou(ByVal Srv As DBService.DBService) As Double
         Dim vouno As Double

@@ -5,7 +5,7 @@ Namespace allaNia
 ''' </summary>
 Public Class ClassOpVouFn
 
-    Public Sub AddOpVou(ByVal tblDataObj As ClassOpVou, ByVal Det As String, ByVal Srv As DBService.DBService)
+    Public Function AddOpVou(ByVal tblDataObj As ClassOpVou, ByVal Det As String, ByVal Srv As DBService.DBService) As Boolean
         Try
             Dim Serializer As New XmlSerializer(GetType(ClassOpVou))
             Dim stbuilder As New System.IO.StringWriter()
@@ -17,10 +17,11 @@ Public Class ClassOpVouFn
             If blnCheck = False Then
                 MessageBox.Show("Not Saved")
             End If
+            Return blnCheck
         Catch
             Throw
         End Try
-    End Sub
+    End Function
 
     Function Get_Vou(ByVal Srv As DBService.DBService) As Double
         Dim vouno As Double

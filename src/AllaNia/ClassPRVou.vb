@@ -80,7 +80,7 @@ Public Class ClassPRVouFn
         End Try
     End Sub
 
-    Public Sub AddOCRVou(ByVal tblDataObj As ClassPRVou, ByVal Det As String, ByVal Srv As DBService.DBService)
+    Public Function AddOCRVou(ByVal tblDataObj As ClassPRVou, ByVal Det As String, ByVal Srv As DBService.DBService) As Boolean
         Try
             Dim Serializer As New XmlSerializer(GetType(ClassPRVou))
             Dim stbuilder As New System.IO.StringWriter()
@@ -92,10 +92,11 @@ Public Class ClassPRVouFn
             If blnCheck = False Then
                 MessageBox.Show("Not Saved")
             End If
+            Return blnCheck
         Catch
             MsgBox(Err.Description)
         End Try
-    End Sub
+    End Function
 
     Function Get_OCRVou(ByVal Srv As DBService.DBService) As Double
         Dim vouno As Double
@@ -137,7 +138,7 @@ Public Class ClassPRVouFn
         Return Dtset.Tables(0)
     End Function
 
-    Public Sub AddODRVou(ByVal tblDataObj As ClassPRVou, ByVal Det As String, ByVal Srv As DBService.DBService)
+    Public Function AddODRVou(ByVal tblDataObj As ClassPRVou, ByVal Det As String, ByVal Srv As DBService.DBService) As Boolean
         Try
             Dim Serializer As New XmlSerializer(GetType(ClassPRVou))
             Dim stbuilder As New System.IO.StringWriter()
@@ -149,10 +150,11 @@ Public Class ClassPRVouFn
             If blnCheck = False Then
                 MessageBox.Show("Not Saved")
             End If
+            Return blnCheck
         Catch
             MsgBox(Err.Description)
         End Try
-    End Sub
+    End Function
 
     Function Get_ODRVou(ByVal Srv As DBService.DBService) As Double
         Dim vouno As Double

@@ -84,7 +84,7 @@ Public Class ClassPayVouFn
         End If
     End Sub
 
-    Public Sub AddPayVou(ByVal tblDataObj As ClassPayVou, ByVal Det As String, ByVal Srv As DBService.DBService)
+    Public Function AddPayVou(ByVal tblDataObj As ClassPayVou, ByVal Det As String, ByVal Srv As DBService.DBService) As Boolean
         Try
             Dim Serializer As New XmlSerializer(GetType(ClassPayVou))
             Dim stbuilder As New System.IO.StringWriter()
@@ -96,12 +96,13 @@ Public Class ClassPayVouFn
             If blnCheck = False Then
                 MessageBox.Show("Not Saved")
             End If
+            Return blnCheck
         Catch
             MsgBox(Err.Description)
         End Try
-    End Sub
+    End Function
 
-    Public Sub AddMPayVou(ByVal tblDataObj As ClassPayVou, ByVal Det As String, ByVal Srv As DBService.DBService)
+    Public Function AddMPayVou(ByVal tblDataObj As ClassPayVou, ByVal Det As String, ByVal Srv As DBService.DBService) As Boolean
         Try
             Dim Serializer As New XmlSerializer(GetType(ClassPayVou))
             Dim stbuilder As New System.IO.StringWriter()
@@ -113,10 +114,11 @@ Public Class ClassPayVouFn
             If blnCheck = False Then
                 MessageBox.Show("Not Saved")
             End If
+            Return blnCheck
         Catch
             MsgBox(Err.Description)
         End Try
-    End Sub
+    End Function
 
     Function Get_MVou(ByVal Srv As DBService.DBService) As Double
         Dim vouno As Double
@@ -157,7 +159,7 @@ Public Class ClassPayVouFn
         Return Dtset.Tables(0)
     End Function
 
-    Public Sub AddMPAYVouZENNOMEX(ByVal tblDataObj As ClassPayVou, ByVal Det As String, ByVal Srv As DBService.DBService)
+    Public Function AddMPAYVouZENNOMEX(ByVal tblDataObj As ClassPayVou, ByVal Det As String, ByVal Srv As DBService.DBService) As Boolean
         Try
             Dim Serializer As New XmlSerializer(GetType(ClassPayVou))
             Dim stbuilder As New System.IO.StringWriter()
@@ -169,10 +171,11 @@ Public Class ClassPayVouFn
             If blnCheck = False Then
                 MessageBox.Show("Not Saved")
             End If
+            Return blnCheck
         Catch
             MsgBox(Err.Description)
         End Try
-    End Sub
+    End Function
 
     Function Get_MPAYVouZENNOMEX(ByVal Srv As DBService.DBService) As Double
         Dim vouno As Double
@@ -206,7 +209,7 @@ Public Class ClassPayVouFn
         Return Dtset.Tables(0)
     End Function
 
-    Public Sub AddMJVDEBITVou(ByVal tblDataObj As ClassPayVou, ByVal Det As String, ByVal Srv As DBService.DBService)
+    Public Function AddMJVDEBITVou(ByVal tblDataObj As ClassPayVou, ByVal Det As String, ByVal Srv As DBService.DBService) As Boolean
         Try
             Dim Serializer As New XmlSerializer(GetType(ClassPayVou))
             Dim stbuilder As New System.IO.StringWriter()
@@ -218,10 +221,11 @@ Public Class ClassPayVouFn
             If blnCheck = False Then
                 MessageBox.Show("Not Saved")
             End If
+            Return blnCheck
         Catch
             MsgBox(Err.Description)
         End Try
-    End Sub
+    End Function
 
     Function Get_MJVDEBITVou(ByVal Srv As DBService.DBService) As Double
         Dim vouno As Double
@@ -255,7 +259,7 @@ Public Class ClassPayVouFn
         Return vouno
     End Function
 
-    Public Sub AddPDCOUTVou(ByVal tblDataObj As ClassPayVou, ByVal Det As String, ByVal Srv As DBService.DBService)
+    Public Function AddPDCOUTVou(ByVal tblDataObj As ClassPayVou, ByVal Det As String, ByVal Srv As DBService.DBService) As Boolean
         Try
             Dim Serializer As New XmlSerializer(GetType(ClassPayVou))
             Dim stbuilder As New System.IO.StringWriter()
@@ -267,10 +271,11 @@ Public Class ClassPayVouFn
             If blnCheck = False Then
                 MessageBox.Show("Not Saved")
             End If
+            Return blnCheck
         Catch
             MsgBox(Err.Description)
         End Try
-    End Sub
+    End Function
 
     Public Sub GetPDCOUTVou(ByRef Vn As Double, ByVal Rctdata As ClassPayVou, ByRef Dt As DataTable, ByVal Srv As DBService.DBService)
         Dim Dtset As New DataSet
@@ -290,7 +295,7 @@ Public Class ClassPayVouFn
         End Try
     End Sub
 
-    Public Sub AddMPDCOUTVou(ByVal tblDataObj As ClassPayVou, ByVal Det As String, ByVal Srv As DBService.DBService)
+    Public Function AddMPDCOUTVou(ByVal tblDataObj As ClassPayVou, ByVal Det As String, ByVal Srv As DBService.DBService) As Boolean
         Try
             Dim Serializer As New XmlSerializer(GetType(ClassPayVou))
             Dim stbuilder As New System.IO.StringWriter()
@@ -302,10 +307,11 @@ Public Class ClassPayVouFn
             If blnCheck = False Then
                 MessageBox.Show("Not Saved")
             End If
+            Return blnCheck
         Catch
             MsgBox(Err.Description)
         End Try
-    End Sub
+    End Function
 
     Function Get_MPDCOUTVou(ByVal Srv As DBService.DBService) As Double
         Dim vouno As Double
@@ -332,7 +338,7 @@ Public Class ClassPayVouFn
         End Try
     End Sub
 
-    Public Sub AddPDCOUTVouZENNOMEX(ByVal tblDataObj As ClassPayVou, ByVal Det As String, ByVal Srv As DBService.DBService)
+    Public Function AddPDCOUTVouZENNOMEX(ByVal tblDataObj As ClassPayVou, ByVal Det As String, ByVal Srv As DBService.DBService) As Boolean
         Try
             Dim Serializer As New XmlSerializer(GetType(ClassPayVou))
             Dim stbuilder As New System.IO.StringWriter()
@@ -344,10 +350,11 @@ Public Class ClassPayVouFn
             If blnCheck = False Then
                 MessageBox.Show("Not Saved")
             End If
+            Return blnCheck
         Catch
             MsgBox(Err.Description)
         End Try
-    End Sub
+    End Function
 
     Function Get_PDCOUTVouZENNOMEX(ByVal Srv As DBService.DBService) As Double
         Dim vouno As Double

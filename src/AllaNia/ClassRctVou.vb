@@ -36,7 +36,7 @@ End Class
 ''' </summary>
 Public Class ClassRctVouFn
 
-    Public Sub AddRctVou(ByVal tblDataObj As ClassRctVou, ByVal Det As String, ByVal Srv As DBService.DBService)
+    Public Function AddRctVou(ByVal tblDataObj As ClassRctVou, ByVal Det As String, ByVal Srv As DBService.DBService) As Boolean
         Try
             Dim Serializer As New XmlSerializer(GetType(ClassRctVou))
             Dim stbuilder As New System.IO.StringWriter()
@@ -48,10 +48,11 @@ Public Class ClassRctVouFn
             If blnCheck = False Then
                 MessageBox.Show("Not Saved")
             End If
+            Return blnCheck
         Catch
             MsgBox(Err.Description)
         End Try
-    End Sub
+    End Function
 
     Function Get_Vou(ByVal Srv As DBService.DBService) As Double
         Dim vouno As Double
@@ -101,7 +102,7 @@ Public Class ClassRctVouFn
         End If
     End Sub
 
-    Public Sub AddMRCTVou(ByVal tblDataObj As ClassRctVou, ByVal Det As String, ByVal Srv As DBService.DBService)
+    Public Function AddMRCTVou(ByVal tblDataObj As ClassRctVou, ByVal Det As String, ByVal Srv As DBService.DBService) As Boolean
         Try
             Dim Serializer As New XmlSerializer(GetType(ClassRctVou))
             Dim stbuilder As New System.IO.StringWriter()
@@ -113,10 +114,11 @@ Public Class ClassRctVouFn
             If blnCheck = False Then
                 MessageBox.Show("Not Saved")
             End If
+            Return blnCheck
         Catch
             MsgBox(Err.Description)
         End Try
-    End Sub
+    End Function
 
     Function Get_MVou(ByVal Srv As DBService.DBService) As Double
         Dim vouno As Double
@@ -164,7 +166,7 @@ Public Class ClassRctVouFn
         Return Dtset.Tables(0)
     End Function
 
-    Public Sub AddMRCTVouZENNOMEX(ByVal tblDataObj As ClassRctVou, ByVal Det As String, ByVal Srv As DBService.DBService)
+    Public Function AddMRCTVouZENNOMEX(ByVal tblDataObj As ClassRctVou, ByVal Det As String, ByVal Srv As DBService.DBService) As Boolean
         Try
             Dim Serializer As New XmlSerializer(GetType(ClassRctVou))
             Dim stbuilder As New System.IO.StringWriter()
@@ -176,10 +178,11 @@ Public Class ClassRctVouFn
             If blnCheck = False Then
                 MessageBox.Show("Not Saved")
             End If
+            Return blnCheck
         Catch
             MsgBox(Err.Description)
         End Try
-    End Sub
+    End Function
 
     Function Get_MVouZENNOMEX(ByVal Srv As DBService.DBService) As Double
         Dim vouno As Double
@@ -213,7 +216,7 @@ Public Class ClassRctVouFn
         Return Dtset.Tables(0)
     End Function
 
-    Public Sub AddCONTRAVou(ByVal tblDataObj As ClassRctVou, ByVal Det As String, ByVal Srv As DBService.DBService)
+    Public Function AddCONTRAVou(ByVal tblDataObj As ClassRctVou, ByVal Det As String, ByVal Srv As DBService.DBService) As Boolean
         Try
             Dim Serializer As New XmlSerializer(GetType(ClassRctVou))
             Dim stbuilder As New System.IO.StringWriter()
@@ -225,10 +228,11 @@ Public Class ClassRctVouFn
             If blnCheck = False Then
                 MessageBox.Show("Not Saved")
             End If
+            Return blnCheck
         Catch
             MsgBox(Err.Description)
         End Try
-    End Sub
+    End Function
 
     Function Get_ContraVouNo(ByVal Srv As DBService.DBService) As Double
         Dim vouno As Double
@@ -255,7 +259,7 @@ Public Class ClassRctVouFn
         End Try
     End Sub
 
-    Public Sub AddMJVCREDITVou(ByVal tblDataObj As ClassRctVou, ByVal Det As String, ByVal Srv As DBService.DBService)
+    Public Function AddMJVCREDITVou(ByVal tblDataObj As ClassRctVou, ByVal Det As String, ByVal Srv As DBService.DBService) As Boolean
         Try
             Dim Serializer As New XmlSerializer(GetType(ClassRctVou))
             Dim stbuilder As New System.IO.StringWriter()
@@ -267,10 +271,11 @@ Public Class ClassRctVouFn
             If blnCheck = False Then
                 MessageBox.Show("Not Saved")
             End If
+            Return blnCheck
         Catch
             MsgBox(Err.Description)
         End Try
-    End Sub
+    End Function
 
     Function Get_MJVouCREDIT(ByVal Srv As DBService.DBService) As Double
         Dim vouno As Double
@@ -297,7 +302,7 @@ Public Class ClassRctVouFn
         End Try
     End Sub
 
-    Public Sub AddBRVOUMCR(ByVal tblDataObj As ClassRctVou, ByVal Det As String, ByVal Srv As DBService.DBService)
+    Public Function AddBRVOUMCR(ByVal tblDataObj As ClassRctVou, ByVal Det As String, ByVal Srv As DBService.DBService) As Boolean
         Try
             Dim Serializer As New XmlSerializer(GetType(ClassRctVou))
             Dim stbuilder As New System.IO.StringWriter()
@@ -309,10 +314,11 @@ Public Class ClassRctVouFn
             If blnCheck = False Then
                 MessageBox.Show("Not Saved")
             End If
+            Return blnCheck
         Catch
             MsgBox(Err.Description)
         End Try
-    End Sub
+    End Function
 
     Function Get_BRLASTVOUMCR(ByVal Srv As DBService.DBService) As Double
         Dim vouno As Double
@@ -339,7 +345,7 @@ Public Class ClassRctVouFn
         End Try
     End Sub
 
-    Public Sub AddBRVOUMDR(ByVal tblDataObj As ClassRctVou, ByVal Det As String, ByVal Srv As DBService.DBService)
+    Public Function AddBRVOUMDR(ByVal tblDataObj As ClassRctVou, ByVal Det As String, ByVal Srv As DBService.DBService) As Boolean
         Try
             Dim Serializer As New XmlSerializer(GetType(ClassRctVou))
             Dim stbuilder As New System.IO.StringWriter()
@@ -351,10 +357,11 @@ Public Class ClassRctVouFn
             If blnCheck = False Then
                 MessageBox.Show("Not Saved")
             End If
+            Return blnCheck
         Catch
             MsgBox(Err.Description)
         End Try
-    End Sub
+    End Function
 
     Function Get_BRLASTVOUMDR(ByVal Srv As DBService.DBService) As Double
         Dim vouno As Double
@@ -388,7 +395,7 @@ Public Class ClassRctVouFn
         Return vouno
     End Function
 
-    Public Sub AddPDCINVou(ByVal tblDataObj As ClassRctVou, ByVal Det As String, ByVal Srv As DBService.DBService)
+    Public Function AddPDCINVou(ByVal tblDataObj As ClassRctVou, ByVal Det As String, ByVal Srv As DBService.DBService) As Boolean
         Try
             Dim Serializer As New XmlSerializer(GetType(ClassRctVou))
             Dim stbuilder As New System.IO.StringWriter()
@@ -400,10 +407,11 @@ Public Class ClassRctVouFn
             If blnCheck = False Then
                 MessageBox.Show("Not Saved")
             End If
+            Return blnCheck
         Catch
             MsgBox(Err.Description)
         End Try
-    End Sub
+    End Function
 
     Public Sub GetPDCINVou(ByRef Vn As Double, ByVal Rctdata As ClassRctVou, ByRef Dt As DataTable, ByVal Srv As DBService.DBService)
         Dim Dtset As New DataSet
@@ -423,7 +431,7 @@ Public Class ClassRctVouFn
         End Try
     End Sub
 
-    Public Sub AddMPDCINVou(ByVal tblDataObj As ClassRctVou, ByVal Det As String, ByVal Srv As DBService.DBService)
+    Public Function AddMPDCINVou(ByVal tblDataObj As ClassRctVou, ByVal Det As String, ByVal Srv As DBService.DBService) As Boolean
         Try
             Dim Serializer As New XmlSerializer(GetType(ClassRctVou))
             Dim stbuilder As New System.IO.StringWriter()
@@ -435,10 +443,11 @@ Public Class ClassRctVouFn
             If blnCheck = False Then
                 MessageBox.Show("Not Saved")
             End If
+            Return blnCheck
         Catch
             MsgBox(Err.Description)
         End Try
-    End Sub
+    End Function
 
     Public Sub GetMPDCINVou(ByRef Vn As Double, ByVal Rctdata As ClassRctVou, ByRef Dt As DataTable, ByVal Srv As DBService.DBService)
         Dim Dtset As New DataSet
@@ -458,7 +467,7 @@ Public Class ClassRctVouFn
         End Try
     End Sub
 
-    Public Sub AddPDCINVouZENNOMEX(ByVal tblDataObj As ClassRctVou, ByVal Det As String, ByVal Srv As DBService.DBService)
+    Public Function AddPDCINVouZENNOMEX(ByVal tblDataObj As ClassRctVou, ByVal Det As String, ByVal Srv As DBService.DBService) As Boolean
         Try
             Dim Serializer As New XmlSerializer(GetType(ClassRctVou))
             Dim stbuilder As New System.IO.StringWriter()
@@ -470,10 +479,11 @@ Public Class ClassRctVouFn
             If blnCheck = False Then
                 MessageBox.Show("Not Saved")
             End If
+            Return blnCheck
         Catch
             MsgBox(Err.Description)
         End Try
-    End Sub
+    End Function
 
     Function Get_MPDCINCNC(ByVal Srv As DBService.DBService) As Double
         Dim vouno As Double
