@@ -168,13 +168,14 @@ Partial Public Class BRJVMDRXgrid
 
             ' Save is disabled before saving so a second click cannot send the voucher twice.
             CmdSave.Enabled = False
-            Call SaveData() : ClearAll() : Txtvou.Focus()
+            If Not SaveData() Then CmdSave.Enabled = m_MJvDrRight : Exit Sub
+            ClearAll() : Txtvou.Focus()
         Catch
             CmdSave.Enabled = m_MJvDrRight
         End Try
     End Sub
 
-    Private Sub SaveData()
+    Private Function SaveData() As Boolean
         Try
 
             Dim StringWriter As New IO.StringWriter
@@ -217,8 +218,8 @@ Partial Public Class BRJVMDRXgrid
             SpDt.TableName = "Table"
             SpDt.WriteXml(StringWriter)
             Dim Sw As New IO.StringWriter
-            If Len(Trim(TxtCode.Text)) = 0 Then MessageBox.Show("Code Blank ! Cannot Save") : Exit Sub
-            If Len(Trim(TxtBc.Text)) = 0 Then MessageBox.Show("Branch  Blank ! Cannot Save") : Exit Sub
+            If Len(Trim(TxtCode.Text)) = 0 Then MessageBox.Show("Code Blank ! Cannot Save") : Exit Function
+            If Len(Trim(TxtBc.Text)) = 0 Then MessageBox.Show("Branch  Blank ! Cannot Save") : Exit Function
             ' The total is worked out again here so LeAmt matches the grid lines at the moment of
             ' saving.
             Call Calc_Total()
@@ -245,13 +246,13 @@ Partial Public Class BRJVMDRXgrid
             ' Det carries the line detail as the XML written above.
             RctData.Det = StringWriter.ToString
 
-            RctDataFn.AddMJVDEBITVou(RctData, RctData.Det, DbService1)
+            Return RctDataFn.AddMJVDEBITVou(RctData, RctData.Det, DbService1)
 
         Catch ex As Exception
             MsgBox(Err.Description)
             Throw
         End Try
-    End Sub
+    End Function
 
 End Class
 End Namespace
