@@ -253,7 +253,7 @@ Partial Public Class BRPDCINXgrid
             ' runs.
             CmdSave.Enabled = False
 
-            SaveData()
+            If Not SaveData() Then CmdSave.Enabled = m_MRvRight : Exit Sub
             ClearAll()
             Txtvou.Focus()
 

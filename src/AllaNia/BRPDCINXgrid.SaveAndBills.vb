@@ -4,7 +4,7 @@ Namespace allaNia
 Partial Public Class BRPDCINXgrid
     Inherits System.Windows.Forms.Form
 
-    Private Sub SaveData()
+    Private Function SaveData() As Boolean
         Try
             Dim i As Integer
             Dim ColDt As New DataTable
@@ -66,8 +66,8 @@ Partial Public Class BRPDCINXgrid
             SpDt.WriteXml(Fsw)
             Dim Sw As New StringWriter
             ' A blank code or branch stops the save before anything reaches the database.
-            If Len(Trim(TxtCode.Text)) = 0 Then MessageBox.Show("Code Blank ! Cannot Save") : Exit Sub
-            If Len(Trim(TxtBc.Text)) = 0 Then MessageBox.Show("Branch  Blank ! Cannot Save") : Exit Sub
+            If Len(Trim(TxtCode.Text)) = 0 Then MessageBox.Show("Code Blank ! Cannot Save") : Exit Function
+            If Len(Trim(TxtBc.Text)) = 0 Then MessageBox.Show("Branch  Blank ! Cannot Save") : Exit Function
             Calc_Total()
             RctData.Accod = UCase(Trim(TxtCode.Text))
             RctData.Acid = Val(TxtCode.Tag)
@@ -103,13 +103,13 @@ Partial Public Class BRPDCINXgrid
             ' This replaces the LblTotal value assigned earlier, so the amount saved is the one
             ' typed in TxtAmt.
             RctData.LeAmt = Val(TxtAmt.Text)
-            RctDataFn.AddPDCINVouZENNOMEX(RctData, RctData.Det, DbService1)
+            Return RctDataFn.AddPDCINVouZENNOMEX(RctData, RctData.Det, DbService1)
 
         Catch
             ' Any error is passed back; the caller shows it and keeps the voucher on screen.
             Throw
         End Try
-    End Sub
+    End Function
 
     Private Sub Fill_BillBack(ByVal slno As Integer, ByVal Code As String, ByVal Acid As Double, ByVal brid As Double)
         Try

@@ -249,7 +249,7 @@ Partial Public Class BRPDCIn
             ' Save stays disabled while the voucher is sent, so a second click cannot submit it
             ' twice.
             CmdSave.Enabled = False
-            SaveData()
+            If Not SaveData() Then CmdSave.Enabled = m_MRvRight : Exit Sub
             ClearAll()
             Txtvou.Focus()
         Catch
@@ -258,7 +258,7 @@ Partial Public Class BRPDCIn
 
     End Sub
 
-    Private Sub SaveData()
+    Private Function SaveData() As Boolean
 
         Try
 
@@ -307,11 +307,11 @@ Partial Public Class BRPDCIn
 
             If Len(Trim(TxtCode.Text)) = 0 Then
                 MessageBox.Show("Code Blank ! Cannot Save")
-                Exit Sub
+                Exit Function
             End If
             If Len(Trim(TxtBc.Text)) = 0 Then
                 MessageBox.Show("Branch  Blank ! Cannot Save")
-                Exit Sub
+                Exit Function
             End If
 
             Calc_Total()
@@ -348,14 +348,14 @@ Partial Public Class BRPDCIn
             ' All lines go as one XML document in Det, together with the header fields, in a
             ' single service call.
             RctData.Det = (strxml.ToString())
-            RctDataFn.AddMPDCINVou(RctData, RctData.Det, DbService1)
+            Return RctDataFn.AddMPDCINVou(RctData, RctData.Det, DbService1)
 
         Catch
             ' Errors are shown here and passed back, so the caller does not clear the form.
             MsgBox(Err.Description)
             Throw
         End Try
-    End Sub
+    End Function
 
     Private Sub Fill_BillBack(ByVal slno As Integer, ByVal Code As String, ByVal Acid As Double, ByVal brid As Double)
 

@@ -181,7 +181,7 @@ Partial Public Class BRPDCOUTXgrid
                 End If
             Next
             CmdSave.Enabled = False
-            SaveData()
+            If Not SaveData() Then CmdSave.Enabled = m_MPvRight : Exit Sub
             ClearAll()
             Txtvou.Focus()
         Catch ex As Exception

@@ -6,7 +6,7 @@ Namespace allaNia
 Partial Public Class BRPDCOUTXgrid
     Inherits System.Windows.Forms.Form
 
-    Private Sub SaveData()
+    Private Function SaveData() As Boolean
         Try
             Dim TdtSW As New IO.StringWriter
             Dim refdt As New DataTable
@@ -55,11 +55,11 @@ Partial Public Class BRPDCOUTXgrid
             'primary(master) tbale
             If Len(Trim(TxtCode.Text)) = 0 Then
                 MessageBox.Show("Code Blank ! Cannot Save")
-                Exit Sub
+                Exit Function
             End If
             If Len(Trim(TxtBc.Text)) = 0 Then
                 MessageBox.Show("Branch  Blank ! Cannot Save")
-                Exit Sub
+                Exit Function
             End If
 
             Call Calc_Total()
@@ -96,14 +96,14 @@ Partial Public Class BRPDCOUTXgrid
             RctData.LeAmt = Val(TxtAmt.Text)
 
 
-            RctDataFn.AddPDCOUTVouZENNOMEX(RctData, RctData.Det, DbService1)
+            Return RctDataFn.AddPDCOUTVouZENNOMEX(RctData, RctData.Det, DbService1)
 
 
         Catch
             ' Any error is passed back; the caller shows it and keeps the voucher on screen.
             Throw
         End Try
-    End Sub
+    End Function
     Private Sub Fill_BillBack(ByVal slno As Integer, ByVal Code As String, ByVal Acid As Double, ByVal brid As Double)
         Try
             ''back billwise data to  godown

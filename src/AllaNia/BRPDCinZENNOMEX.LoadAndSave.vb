@@ -234,7 +234,7 @@ Partial Public Class BRPDCinZENNOMEX
             ' Disabled before the service call so a second click cannot send the same voucher
             ' again while it runs.
             CmdSave.Enabled = False
-            SaveData()
+            If Not SaveData() Then CmdSave.Enabled = m_MRvRight : Exit Sub
             ClearAll()
             Txtvou.Focus()
         Catch
@@ -243,7 +243,7 @@ Partial Public Class BRPDCinZENNOMEX
 
     End Sub
    
-    Private Sub SaveData()
+    Private Function SaveData() As Boolean
         Try
             Dim Xstring As New StringWriter
             Dim daText As System.Data.DataTable = New DataTable()
@@ -309,12 +309,12 @@ Partial Public Class BRPDCinZENNOMEX
 
             If Len(Trim(TxtCode.Text)) = 0 Then
                 MessageBox.Show("Code Blank ! Cannot Save")
-                Exit Sub
+                Exit Function
             End If
             
             If Len(Trim(TxtBc.Text)) = 0 Then
                 MessageBox.Show("Branch  Blank ! Cannot Save")
-                Exit Sub
+                Exit Function
             End If
             ' Recalculated so LblTotal reflects the grid as it is at save time.
             Call Calc_Total()
@@ -354,7 +354,7 @@ Partial Public Class BRPDCinZENNOMEX
             RctData.Det = Xstring.ToString
             RctData.Rc = Trim(TxtRc.Text)
             RctData.LeAmt = Val(TxtAmt.Text)
-            RctDataFn.AddPDCINVouZENNOMEX(RctData, RctData.Det, DbService1)
+            Return RctDataFn.AddPDCINVouZENNOMEX(RctData, RctData.Det, DbService1)
 
         Catch
             
@@ -362,7 +362,7 @@ Partial Public Class BRPDCinZENNOMEX
             Throw
 
         End Try
-    End Sub
+    End Function
 
 End Class
 End Namespace

@@ -290,8 +290,7 @@ Partial Public Class BRPdcOut
             RctData.Vouno = Val(Txtvou.Text)
             RctData.Det = Sw.ToString
 
-            Call RctDataFn.AddMPDCOUTVou(RctData, RctData.Det, DbService1)
-            SaveOk = True
+            SaveOk = RctDataFn.AddMPDCOUTVou(RctData, RctData.Det, DbService1)
 
         Catch
             MsgBox(Err.Description)

@@ -235,7 +235,7 @@ Partial Public Class BRPdcOutZENNOMEX
             ' Save is disabled before the service call, so a second click cannot submit the same
             ' voucher again.
             CmdSave.Enabled = False
-            SaveData()
+            If Not SaveData() Then CmdSave.Enabled = m_MRvRight : Exit Sub
             ClearAll()
             Txtvou.Focus()
         Catch
@@ -243,7 +243,7 @@ Partial Public Class BRPdcOutZENNOMEX
         End Try
 
     End Sub
-    Private Sub SaveData()
+    Private Function SaveData() As Boolean
         Try
             Dim Detxr5 As New StringWriter()
             Dim dt As New DataTable()
@@ -301,11 +301,11 @@ Partial Public Class BRPdcOutZENNOMEX
 
             If Len(Trim(TxtCode.Text)) = 0 Then
                 MessageBox.Show("Code Blank ! Cannot Save")
-                Exit Sub
+                Exit Function
             End If
             If Len(Trim(TxtBc.Text)) = 0 Then
                 MessageBox.Show("Branch  Blank ! Cannot Save")
-                Exit Sub
+                Exit Function
             End If
             Calc_Total()
             RctData.Accod = UCase(Trim(TxtCode.Text))
@@ -345,14 +345,14 @@ Partial Public Class BRPdcOutZENNOMEX
             RctData.Det = Detxr5.ToString()
             RctData.Rc = Trim(TxtRc.Text)
             RctData.LeAmt = Val(TxtAmt.Text)
-            RctDataFn.AddPDCOUTVouZENNOMEX(RctData, RctData.Det, DbService1)
+            Return RctDataFn.AddPDCOUTVouZENNOMEX(RctData, RctData.Det, DbService1)
         Catch ex As Exception
             MsgBox(Err.Description)
             Throw
 
 
         End Try
-    End Sub
+    End Function
 
 
 End Class

@@ -146,14 +146,14 @@ Partial Public Class PDCIn
                     Exit Sub
                 End If
             End If
-            SaveData()
+            If Not SaveData() Then Exit Sub
             ClearAll()
             Txtvou.Focus()
         Catch ex As Exception
         End Try
     End Sub
 
-    Private Sub SaveData()
+    Private Function SaveData() As Boolean
         Dim dt As String
         Dim edt As String
         Try
@@ -197,7 +197,7 @@ Partial Public Class PDCIn
 
             If Len(Trim(TxtCode.Text)) = 0 Then
                 MessageBox.Show("Code Blank ! Cannot Save")
-                Exit Sub
+                Exit Function
             End If
 
             Calc_Total()
@@ -226,11 +226,11 @@ Partial Public Class PDCIn
             RctData.Opcid = rnull(KtFlex1.TextMatrix(1, 13))
             RctData.Vouno = Val(Txtvou.Text)
             RctData.Det = sw.ToString()
-            RctDataFn.AddPDCINVou(RctData, RctData.Det, DbService1)
+            Return RctDataFn.AddPDCINVou(RctData, RctData.Det, DbService1)
         Catch ex As Exception
             MsgBox(Err.Description)
         End Try
-    End Sub
+    End Function
 
     Sub scatter()
         Try

@@ -219,7 +219,7 @@ Partial Public Class PDCOUT
                 MessageBox.Show("Code Blank ! Cannot Save")
                 Exit Sub
             End If
-            SaveData()
+            If Not SaveData() Then Exit Sub
             ClearAll()
             Txtvou.Focus()
         Catch ex As Exception
@@ -227,7 +227,7 @@ Partial Public Class PDCOUT
         End Try
     End Sub
 
-    Private Sub SaveData()
+    Private Function SaveData() As Boolean
         Dim dt As Date
         Dim edt As Date
         Try
@@ -282,11 +282,11 @@ Partial Public Class PDCOUT
             ' A blank code aborts the save before anything is sent to the service.
             If Len(Trim(TxtCode.Text)) = 0 Then
                 MessageBox.Show("Code Blank ! Cannot Save")
-                Exit Sub
+                Exit Function
             End If
             If Len(Trim(TxtBc.Text)) = 0 Then
                 MessageBox.Show("Branch  Blank ! Cannot Save")
-                Exit Sub
+                Exit Function
             End If
 
             ' The total is recomputed so LeAmt matches the grid at the moment of saving.
@@ -320,12 +320,12 @@ Partial Public Class PDCOUT
             RctData.Opcid = rnull(KtFlex1.TextMatrix(1, 13))
             RctData.Vouno = Val(Txtvou.Text)
             RctData.Det = sw.ToString()
-            RctDataFn.AddPDCOUTVou(RctData, RctData.Det, DbService1)
+            Return RctDataFn.AddPDCOUTVou(RctData, RctData.Det, DbService1)
 
         Catch ex As Exception
             Throw
         End Try
-    End Sub
+    End Function
     Private Sub Fill_BillBack(ByVal slno As Integer, ByVal Code As String, ByVal Acid As Double)
 
         Try

@@ -38,4 +38,97 @@ Public Class PdcVoucherFaultTests
                    f.Close()
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub A_branchwise_PDC_in_the_service_fails_to_save_stays_on_screen()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Dim f = OpenFrom(Of BRPDCINXgrid)(m.BranchwisePDCInToolStripMenuItem)
+                   f.Txtvou.Focus()
+                   f.TxtCode.Focus()
+                   f.TxtCode.Text = "CASH"
+                   Dim g = Inner(f.GridControl2)
+                   Type(g, 0, "AcCode", "C001")
+                   Type(g, 0, "Branch", "HO")
+                   Type(g, 0, "CrAmount", "300")
+                   f.TxtNar.Text = "T75 NARRATION"
+                   SaveUnreachable(f.CmdSave)
+                   Assert.Equal("C001", Convert.ToString(f.GridView2.GetRowCellValue(0, "AcCode")))
+                   Assert.Equal("T75 NARRATION", f.TxtNar.Text)
+                   Assert.True(f.CmdSave.Enabled)
+                   f.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub A_branchwise_PDC_out_the_service_fails_to_save_stays_on_screen()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Dim f = OpenFrom(Of BRPDCOUTXgrid)(m.BranchwisePDCOutToolStripMenuItem)
+                   f.Txtvou.Focus()
+                   f.TxtCode.Focus()
+                   f.TxtCode.Text = "CASH"
+                   Dim g = Inner(f.GridControl2)
+                   Type(g, 0, "AcCode", "C001")
+                   Type(g, 0, "Branch", "HO")
+                   Type(g, 0, "DrAmount", "250")
+                   f.TxtNar.Text = "T75 NARRATION"
+                   SaveUnreachable(f.CmdSave)
+                   Assert.Equal("C001", Convert.ToString(f.GridView2.GetRowCellValue(0, "AcCode")))
+                   Assert.Equal("T75 NARRATION", f.TxtNar.Text)
+                   Assert.True(f.CmdSave.Enabled)
+                   f.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub A_PDC_in_the_service_fails_to_save_stays_on_screen()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Account("T75QI", "T75 PDC IN", "CUA")
+                   Dim f = OpenFrom(Of PDCIn)(m.PDCIN)
+                   TypeIn(f.TxtCode, "T75QI")
+                   f.Txtvou.Select()
+                   Cell(f.KtFlex1, 1, 1, "C001")
+                   Cell(f.KtFlex1, 1, 3, "CHQ75")
+                   Cell(f.KtFlex1, 1, 5, "430")
+                   f.TxtNar.Text = "T75 NARRATION"
+                   SaveUnreachable(f.CmdSave)
+                   Assert.Equal("C001", f.KtFlex1.TextMatrix(1, 1).Trim())
+                   Assert.Equal("T75 NARRATION", f.TxtNar.Text)
+                   Assert.True(f.CmdSave.Enabled)
+                   f.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub A_PDC_out_the_service_fails_to_save_stays_on_screen()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Account("T75QO", "T75 PDC OUT", "CUL")
+                   Dim f = OpenFrom(Of PDCOUT)(m.pdcout)
+                   f.Txtvou.Select()
+                   TypeIn(f.TxtCode, "T75QO")
+                   Cell(f.KtFlex1, 1, 1, "S001")
+                   Cell(f.KtFlex1, 1, 3, "CHQ75")
+                   Cell(f.KtFlex1, 1, 5, "140")
+                   f.TxtNar.Text = "T75 NARRATION"
+                   SaveUnreachable(f.CmdSave)
+                   Assert.Equal("S001", f.KtFlex1.TextMatrix(1, 1).Trim())
+                   Assert.Equal("T75 NARRATION", f.TxtNar.Text)
+                   Assert.True(f.CmdSave.Enabled)
+                   f.Close()
+               End Sub)
+    End Sub
+
+    ''' <summary>Clicks save while the service cannot be reached.</summary>
+    Private Shared Sub SaveUnreachable(save As Button)
+        Dim url = m_URL
+        m_URL = "http://127.0.0.1:9/DBService.asmx"
+        Try
+            save.PerformClick()
+        Finally
+            m_URL = url
+        End Try
+    End Sub
 End Class
