@@ -203,7 +203,7 @@ Partial Public Class BRRctvouAdvXgrid
             ' Save is disabled before SaveData so a second click during the save cannot submit
             ' again.
             CmdSave.Enabled = False
-            SaveData()
+            If Not SaveData() Then CmdSave.Enabled = m_MRvRightZENNOMEX : Exit Sub
             ClearAll()
             Txtvou.Focus()
 

@@ -2,7 +2,7 @@ Namespace allaNia
 Partial Public Class BRRctvouAdvXgrid
     Inherits System.Windows.Forms.Form
 
-    Private Sub SaveData()
+    Private Function SaveData() As Boolean
         Try
             Dim Det As New IO.StringWriter()
             Dim DetTable As New DataTable
@@ -63,12 +63,12 @@ Partial Public Class BRRctvouAdvXgrid
             ' blank code or branch saves nothing.
             If Len(Trim(TxtCode.Text)) = 0 Then
                 MessageBox.Show("Code Blank ! Cannot Save")
-                Exit Sub
+                Exit Function
             End If
 
             If Len(Trim(TxtBc.Text)) = 0 Then
                 MessageBox.Show("Branch  Blank ! Cannot Save")
-                Exit Sub
+                Exit Function
             End If
             ' Calc_Total runs before LblTotal is read below.
             Call Calc_Total()
@@ -106,13 +106,13 @@ Partial Public Class BRRctvouAdvXgrid
             ' This replaces the LblTotal value set above, so the amount passed to AddMRCTVouZENNOMEX is
             ' TxtAmt.
             RctData.LeAmt = Val(TxtAmt.Text)
-            RctDataFn.AddMRCTVouZENNOMEX(RctData, RctData.Det, DbService1)
+            Return RctDataFn.AddMRCTVouZENNOMEX(RctData, RctData.Det, DbService1)
 
         Catch ex As Exception
-            ' Any failure, including one inside AddMRCTVouZENNOMEX, goes to the caller, which reports it.
+            ' Any failure here goes to the caller, which reports it. AddMRCTVouZENNOMEX reports its own.
             Throw
         End Try
-    End Sub
+    End Function
     Private Sub Fill_BillBack(ByVal slno As Integer, ByVal Code As String, ByVal Acid As Double, ByVal brid As Double)
         Try
             ColGrid.Tag = "Y"

@@ -220,7 +220,7 @@ Partial Public Class BRRctvouXgrid
             ' Save is disabled before SaveData runs, so another click cannot start a second save
             ' while this one is in progress.
             CmdSave.Enabled = False
-            SaveData()
+            If Not SaveData() Then CmdSave.Enabled = m_MRvRight : Exit Sub
             ClearAll()
             Txtvou.Focus()
 

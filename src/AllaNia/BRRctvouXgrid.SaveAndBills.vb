@@ -2,7 +2,7 @@ Namespace allaNia
 Partial Public Class BRRctvouXgrid
     Inherits System.Windows.Forms.Form
 
-    Private Sub SaveData()
+    Private Function SaveData() As Boolean
         Try
             Dim StrXMlLgrid As New IO.StringWriter
             Dim Dtdet As New DataTable
@@ -48,8 +48,8 @@ Partial Public Class BRRctvouXgrid
             Dim StrXmlHbk As New IO.StringWriter
 
 
-            If Len(Trim(TxtCode.Text)) = 0 Then MessageBox.Show("Code Blank ! Cannot Save") : Exit Sub
-            If Len(Trim(TxtBc.Text)) = 0 Then MessageBox.Show("Branch  Blank ! Cannot Save") : Exit Sub
+            If Len(Trim(TxtCode.Text)) = 0 Then MessageBox.Show("Code Blank ! Cannot Save") : Exit Function
+            If Len(Trim(TxtBc.Text)) = 0 Then MessageBox.Show("Branch  Blank ! Cannot Save") : Exit Function
             ' Totals are recalculated before LblTotal is read, so the saved amount matches the
             ' current grid.
             Calc_Total()
@@ -80,12 +80,12 @@ Partial Public Class BRRctvouXgrid
             RctData.Vouno = Val(Txtvou.Text)
             RctData.Det = StrXMlLgrid.ToString
             RctData.Rc = Trim(TxtRc.Text)
-            RctDataFn.AddMRCTVou(RctData, RctData.Det, DbService1)
+            Return RctDataFn.AddMRCTVou(RctData, RctData.Det, DbService1)
 
         Catch
             Throw
         End Try
-    End Sub
+    End Function
     Private Sub Fill_BillBack(ByVal slno As Integer, ByVal Code As String, ByVal Acid As Double, ByVal brid As Double)
         Try
             ' Tag "Y" marks the grid as being written to the database. It is reset to empty when

@@ -220,17 +220,17 @@ Partial Public Class BRReceiptvoucher
                 End If
             Next
             ' Save is disabled before the call so a second click cannot post the voucher twice.
-            ' SaveData reports its own errors and rethrows them, so ClearAll runs only when the
-            ' save succeeded.
+            ' SaveData reports its own errors and rethrows them, and answers False when the
+            ' voucher is not saved, so ClearAll runs only when the save succeeded.
             CmdSave.Enabled = False
-            SaveData()
+            If Not SaveData() Then CmdSave.Enabled = m_MRvRight : Exit Sub
             ClearAll()
             Txtvou.Focus()
         Catch
             CmdSave.Enabled = m_MRvRight
         End Try
     End Sub
-    Private Sub SaveData()
+    Private Function SaveData() As Boolean
 
         Try
             Dim strWriter As New System.IO.StringWriter()
@@ -278,11 +278,11 @@ Partial Public Class BRReceiptvoucher
 
             If Len(Trim(TxtCode.Text)) = 0 Then
                 MessageBox.Show("Code Blank ! Cannot Save")
-                Exit Sub
+                Exit Function
             End If
             If Len(Trim(TxtBc.Text)) = 0 Then
                 MessageBox.Show("Branch  Blank ! Cannot Save")
-                Exit Sub
+                Exit Function
             End If
 
             ' The total is recomputed just before it is copied into LeAmt, so the header amount
@@ -323,14 +323,14 @@ Partial Public Class BRReceiptvoucher
             RctData.Vouno = Val(Txtvou.Text)
             RctData.Det = strWriter.ToString()
 
-            RctDataFn.AddMRCTVou(RctData, RctData.Det, DbService1)
+            Return RctDataFn.AddMRCTVou(RctData, RctData.Det, DbService1)
 
         Catch
             MsgBox(Err.Description)
             Throw
         End Try
 
-    End Sub
+    End Function
     ''' <summary>
     ''' Settlements for this voucher and serial are deleted first, then re-added for each bill row
     ''' whose adjusted plus discount amount is non-zero. Any other row is dropped.

@@ -236,7 +236,7 @@ Partial Public Class BRReceiptvoucherZENNOMEX
             ' The button is disabled before saving, so a second click cannot start another save of
             ' the same voucher.
             CmdSave.Enabled = False
-            SaveData()
+            If Not SaveData() Then CmdSave.Enabled = m_MRvRightZENNOMEX : Exit Sub
             ClearAll()
             Txtvou.Focus()
         Catch
@@ -244,7 +244,7 @@ Partial Public Class BRReceiptvoucherZENNOMEX
         End Try
     End Sub
 
-    Private Sub SaveData()
+    Private Function SaveData() As Boolean
         Try
             Dim i As Integer
             Dim strWriter As New StringWriter
@@ -294,12 +294,12 @@ Partial Public Class BRReceiptvoucherZENNOMEX
 
             If Len(Trim(TxtCode.Text)) = 0 Then
                 MessageBox.Show("Code Blank ! Cannot Save")
-                Exit Sub
+                Exit Function
             End If
 
             If Len(Trim(TxtBc.Text)) = 0 Then
                 MessageBox.Show("Branch  Blank ! Cannot Save")
-                Exit Sub
+                Exit Function
             End If
 
 
@@ -345,7 +345,7 @@ Partial Public Class BRReceiptvoucherZENNOMEX
             RctData.Det = strWriter.ToString()
             RctData.Rc = Trim(TxtRc.Text)
             RctData.LeAmt = Val(TxtAmt.Text)
-            RctDataFn.AddMRCTVouZENNOMEX(RctData, RctData.Det, DbService1)
+            Return RctDataFn.AddMRCTVouZENNOMEX(RctData, RctData.Det, DbService1)
 
 
         Catch ex As Exception
@@ -353,7 +353,7 @@ Partial Public Class BRReceiptvoucherZENNOMEX
             Throw
         End Try
 
-    End Sub
+    End Function
 
 End Class
 End Namespace

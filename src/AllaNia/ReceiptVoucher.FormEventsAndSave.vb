@@ -238,7 +238,8 @@ Partial Public Class ReceiptVoucher
                 End If
             End If
 
-            CmdSave.Enabled = False : Call SaveData() : ClearAll() : Txtvou.Focus()
+            CmdSave.Enabled = False : If Not SaveData() Then CmdSave.Enabled = m_RvRight : Exit Sub
+            ClearAll() : Txtvou.Focus()
 
         Catch
             MsgBox(Err.Description)
@@ -251,7 +252,7 @@ Partial Public Class ReceiptVoucher
 
     End Function
 
-    Private Sub SaveData()
+    Private Function SaveData() As Boolean
         Try
             Dim sw As StringWriter = New StringWriter
             Dim ldate As DateTime
@@ -305,10 +306,10 @@ Partial Public Class ReceiptVoucher
             SpDt.TableName = "Table"
             SpDt.WriteXml(sw)
             If Len(Trim(TxtCode.Text)) = 0 Then
-                MessageBox.Show("Code Blank ! Cannot Save") : Exit Sub
+                MessageBox.Show("Code Blank ! Cannot Save") : Exit Function
             End If
             If Len(Trim(TxtBc.Text)) = 0 Then
-                MessageBox.Show("Branch  Blank ! Cannot Save") : Exit Sub
+                MessageBox.Show("Branch  Blank ! Cannot Save") : Exit Function
             End If
             Call Calc_Total()
 
@@ -350,12 +351,12 @@ Partial Public Class ReceiptVoucher
             RctData.Det = sw.ToString
             RctData.Rc = Trim(TxtRc.Text)
 
-            RctDataFn.AddRctVou(RctData, RctData.Det, DbService1)
+            Return RctDataFn.AddRctVou(RctData, RctData.Det, DbService1)
         Catch
             ' The caller shows the error once and keeps the unsaved entries on screen.
             Throw
         End Try
-    End Sub
+    End Function
 
 
     Private Sub Fill_BillBack(slno As Integer, Code As String, Acid As Double)

@@ -1,7 +1,7 @@
 Imports System.Threading.Tasks
 Imports allaNia
 
-''' <summary>Faults of the branch-wise receipt screens, each entered through its screen as
+''' <summary>Faults of the receipt screens, each entered through its screen as
 ''' Mainform opens it.</summary>
 Public Class ReceiptVoucherFaultTests
     <Fact>
@@ -53,5 +53,87 @@ Public Class ReceiptVoucherFaultTests
                    f.Close()
                End Sub))
         Assert.True(run.Wait(TimeSpan.FromSeconds(120)), "the screen stopped answering on loading the voucher")
+    End Sub
+
+    <Fact>
+    Public Sub A_receipt_the_service_fails_to_save_stays_on_screen()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Dim f = OpenFrom(Of ReceiptVoucher)(m.Receipt_Voucher)
+                   f.Txtvou.Select()
+                   Cell(f.KtFlex1, 1, 1, "C001")
+                   Cell(f.KtFlex1, 1, 5, "700")
+                   f.TxtNar.Text = "T75 NARRATION"
+                   ' The service cannot be reached while saving.
+                   Dim url = m_URL
+                   m_URL = "http://127.0.0.1:9/DBService.asmx"
+                   Try
+                       f.CmdSave.PerformClick()
+                   Finally
+                       m_URL = url
+                   End Try
+                   Assert.Equal("C001", f.KtFlex1.get_TextMatrix(1, 1).Trim())
+                   Assert.Equal("T75 NARRATION", f.TxtNar.Text)
+                   Assert.True(f.CmdSave.Enabled)
+                   f.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub A_branchwise_receipt_the_service_fails_to_save_stays_on_screen()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Dim f = OpenFrom(Of BRRctvouXgrid)(m.branchwisereceiptvoucher)
+                   TypeIn(f.TxtCode, "CASH")
+                   f.Txtvou.Select()
+                   f.TxtBc.Text = "HO"
+                   Dim g = Inner(f.GridControl2)
+                   Dim r = g.RowCount - 1
+                   Type(g, r, "AcCode", "C001")
+                   Type(g, r, "Branch", "HO")
+                   Type(g, r, "CrAmount", "50")
+                   f.TxtNar.Text = "T75 NARRATION"
+                   ' The service cannot be reached while saving.
+                   Dim url = m_URL
+                   m_URL = "http://127.0.0.1:9/DBService.asmx"
+                   Try
+                       f.CmdSave.PerformClick()
+                   Finally
+                       m_URL = url
+                   End Try
+                   Assert.Equal("C001", Convert.ToString(f.GridView2.GetRowCellValue(0, "AcCode")))
+                   Assert.Equal("T75 NARRATION", f.TxtNar.Text)
+                   Assert.True(f.CmdSave.Enabled)
+                   f.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub An_advanced_receipt_the_service_fails_to_save_stays_on_screen()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Dim f = OpenFrom(Of BRRctvouAdvXgrid)(m.ReceiptVocuherAdvanced)
+                   TypeIn(f.TxtCode, "CASH")
+                   f.Txtvou.Select()
+                   TypeIn(f.TxtBc, "HO")
+                   Dim g = Inner(f.GridControl2)
+                   Dim r = g.RowCount - 1
+                   Type(g, r, "AcCode", "C001")
+                   Type(g, r, "Branch", "HO")
+                   Type(g, r, "CrAmount", "60")
+                   f.TxtNar.Text = "T75 NARRATION"
+                   ' The service cannot be reached while saving.
+                   Dim url = m_URL
+                   m_URL = "http://127.0.0.1:9/DBService.asmx"
+                   Try
+                       f.CmdSave.PerformClick()
+                   Finally
+                       m_URL = url
+                   End Try
+                   Assert.Equal("C001", Convert.ToString(f.GridView2.GetRowCellValue(0, "AcCode")))
+                   Assert.Equal("T75 NARRATION", f.TxtNar.Text)
+                   Assert.True(f.CmdSave.Enabled)
+                   f.Close()
+               End Sub)
     End Sub
 End Class
