@@ -326,7 +326,7 @@ Partial Public Class BRPDCINXgrid
             Next
             Calc_Total()
             If CmdSave.Enabled = True Then
-                SaveData()
+                If Not SaveData() Then Exit Sub
             End If
             Dim aRpt As New Rpt_Viewer
             Dim aReport As New ReportDocument

@@ -363,7 +363,7 @@ Partial Public Class BRPDCOUTXgrid
             Next
             Calc_Total()
             If CmdSave.Enabled = True Then
-                SaveData()
+                If Not SaveData() Then Exit Sub
             End If
             Dim aRpt As New Rpt_Viewer
             Dim aReport As New ReportDocument

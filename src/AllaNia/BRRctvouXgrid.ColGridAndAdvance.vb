@@ -222,7 +222,7 @@ Partial Public Class BRRctvouXgrid
             ' Totals are recalculated before saving. A read-only voucher (save disabled) is
             ' printed without being saved again.
             Calc_Total()
-            If CmdSave.Enabled Then SaveData()
+            If CmdSave.Enabled AndAlso Not SaveData() Then Exit Sub
             Dim FrmRpt_ViewerA As Rpt_Viewer = New Rpt_Viewer
             Dim RptDoca As ReportDocument = New ReportDocument
             Dim dtv As New DataTable

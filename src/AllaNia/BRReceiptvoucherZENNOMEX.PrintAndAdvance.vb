@@ -50,7 +50,7 @@ Partial Public Class BRReceiptvoucherZENNOMEX
             ' number, so it prints the stored voucher.
             Calc_Total()
             If CmdSave.Enabled Then
-                SaveData()
+                If Not SaveData() Then Exit Sub
             End If
             Dim Printdia As New Rpt_Viewer
             Dim RptDoc As New CrystalDecisions.CrystalReports.Engine.ReportDocument

@@ -219,7 +219,7 @@ Exit_Sub:
             ' The voucher is saved first when saving is allowed, because the report data is read
             ' back from the service by voucher number.
             If CmdSave.Enabled Then
-                Call SaveData()
+                If Not SaveData() Then Exit Sub
             End If
             Dim frm As Rpt_Viewer
             frm = New Rpt_Viewer()
