@@ -100,13 +100,14 @@ Partial Public Class BRJVMCRXgrid
                 End If
             Next Ro
             CmdSave.Enabled = False
-            Call SaveData() : ClearAll() : Txtvou.Focus()
+            If Not SaveData() Then CmdSave.Enabled = m_MJvCrRight : Exit Sub
+            ClearAll() : Txtvou.Focus()
         Catch
             CmdSave.Enabled = m_MJvCrRight
         End Try
     End Sub
 
-    Private Sub SaveData()
+    Private Function SaveData() As Boolean
         Try
 
             Dim StringWriter As New IO.StringWriter
@@ -149,8 +150,8 @@ Partial Public Class BRJVMCRXgrid
             SpDt.TableName = "Table"
             SpDt.WriteXml(StringWriter)
             Dim Sw As New IO.StringWriter
-            If Len(Trim(TxtCode.Text)) = 0 Then MessageBox.Show("Code Blank ! Cannot Save") : Exit Sub
-            If Len(Trim(TxtBc.Text)) = 0 Then MessageBox.Show("Branch  Blank ! Cannot Save") : Exit Sub
+            If Len(Trim(TxtCode.Text)) = 0 Then MessageBox.Show("Code Blank ! Cannot Save") : Exit Function
+            If Len(Trim(TxtBc.Text)) = 0 Then MessageBox.Show("Branch  Blank ! Cannot Save") : Exit Function
             ' The total is worked out again here so LeAmt matches the grid lines at the moment of
             ' saving.
             Call Calc_Total()
@@ -177,13 +178,13 @@ Partial Public Class BRJVMCRXgrid
             ' Det carries the line detail as the XML written above.
             RctData.Det = StringWriter.ToString
 
-            RctDataFn.AddMJVCREDITVou(RctData, RctData.Det, DbService1)
+            Return RctDataFn.AddMJVCREDITVou(RctData, RctData.Det, DbService1)
 
         Catch ex As Exception
             MsgBox(Err.Description)
             Throw
         End Try
-    End Sub
+    End Function
 
     Public Sub scatter()
         Try
