@@ -159,14 +159,14 @@ Partial Public Class BRMCRVOUXgrid
             ' Save is turned off before SaveData runs, so a further click cannot send the same
             ' voucher again.
             CmdSave.Enabled = False
-            SaveData()
+            If Not SaveData() Then CmdSave.Enabled = m_BRVOUMCRRight : Exit Sub
             ClearAll()
             Txtvou.Focus()
         Catch
             CmdSave.Enabled = m_BRVOUMCRRight
         End Try
     End Sub
-    Private Sub SaveData()
+    Private Function SaveData() As Boolean
         Try
             Dim Xmlstr As New System.IO.StringWriter, Xmlstr1 As System.IO.StringWriter
             Dim vtmptable As New DataTable
@@ -216,10 +216,10 @@ Partial Public Class BRMCRVOUXgrid
 
             If Len(Trim(TxtCode.Text)) = 0 Then
                 MessageBox.Show("Code Blank ! Cannot Save")
-                Exit Sub
+                Exit Function
             ElseIf Len(Trim(TxtBc.Text)) = 0 Then
                 MessageBox.Show("Branch  Blank ! Cannot Save")
-                Exit Sub
+                Exit Function
             End If
             ' The total is recalculated so LeAmt matches the grid at the moment of saving.
             Calc_Total()
@@ -249,13 +249,13 @@ Partial Public Class BRMCRVOUXgrid
             RctData.Lechn = Trim(TxtChn.Text)
             RctData.Vouno = Val(Txtvou.Text)
             RctData.Det = Xmlstr.ToString
-            RctDataFn.AddBRVOUMCR(RctData, RctData.Det, DbService1)
+            Return RctDataFn.AddBRVOUMCR(RctData, RctData.Det, DbService1)
         Catch
             ' Only this method reports the error text; the callers' Catch blocks stay silent.
             MsgBox(Err.Description)
             Throw
         End Try
-    End Sub
+    End Function
 
 End Class
 End Namespace

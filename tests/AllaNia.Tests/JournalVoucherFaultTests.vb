@@ -134,6 +134,35 @@ Public Class JournalVoucherFaultTests
                        End Sub)
     End Sub
 
+    <Fact>
+    Public Sub A_branchwise_MCR_voucher_the_service_fails_to_save_stays_on_screen()
+        RunWithin(120, Sub()
+                           Dim m = Admin()
+                           Dim f = OpenFrom(Of BRMCRVOUXgrid)(m.BranchwiseVoucherMCR)
+                           Branch()
+                           f.Txtvou.Select()
+                           TypeIn(f.TxtCode, "CASH")
+                           f.TxtBc.Text = "HO"
+                           Dim g = Inner(f.GridControl2)
+                           Type(g, 0, "AcCode", "C001")
+                           Type(g, 0, "Branch", "T67")
+                           Type(g, 0, "CrAmount", "25")
+                           f.TxtNar.Text = "T75 NARRATION"
+                           ' The service cannot be reached while saving.
+                           Dim url = m_URL
+                           m_URL = "http://127.0.0.1:9/DBService.asmx"
+                           Try
+                               f.CmdSave.PerformClick()
+                           Finally
+                               m_URL = url
+                           End Try
+                           Assert.Equal("C001", Convert.ToString(f.GridView2.GetRowCellValue(0, "AcCode")))
+                           Assert.Equal("T75 NARRATION", f.TxtNar.Text)
+                           Assert.True(f.CmdSave.Enabled)
+                           f.Close()
+                       End Sub)
+    End Sub
+
     ''' <summary>With Balance ticked, types the accounts of two lines (C001, then S001), then goes back to the
     ''' first line and types its branch, a branch of the test's own.</summary>
     Private Shared Sub BranchOfFirstLine(vou As TextBox, code As TextBox, balance As CheckBox, grid As DevExpress.XtraGrid.GridControl)
