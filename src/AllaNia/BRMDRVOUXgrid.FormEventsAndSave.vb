@@ -198,14 +198,14 @@ Partial Public Class BRMDRVOUXgrid
             ' Save is disabled before the service call, so the button cannot be clicked again
             ' while the voucher is being saved.
             CmdSave.Enabled = False
-            SaveData()
+            If Not SaveData() Then CmdSave.Enabled = m_MJvDrRight : Exit Sub
             ClearAll()
             Txtvou.Focus()
         Catch
             CmdSave.Enabled = m_MJvDrRight
         End Try
     End Sub
-    Private Sub SaveData()
+    Private Function SaveData() As Boolean
         Try
             Dim SW As New System.IO.StringWriter, BrdtTemp As System.IO.StringWriter, SW1 As System.IO.StringWriter
             Dim i As Integer
@@ -273,12 +273,12 @@ Partial Public Class BRMDRVOUXgrid
 
             If Len(Trim(TxtCode.Text)) = 0 Then
                 MessageBox.Show("Code Blank ! Cannot Save")
-                Exit Sub
+                Exit Function
             End If
 
             If Len(Trim(TxtBc.Text)) = 0 Then
                 MessageBox.Show("Branch  Blank ! Cannot Save")
-                Exit Sub
+                Exit Function
             End If
             ' The total is worked out again here, so LeAmt matches the grid as it is at save time.
             Calc_Total()
@@ -314,12 +314,12 @@ Partial Public Class BRMDRVOUXgrid
             ' Val yields 0 for a non-numeric voucher number.
             RctData.Vouno = Val(Txtvou.Text)
             RctData.Det = SW.ToString
-            RctDataFn.AddBRVOUMDR(RctData, RctData.Det, DbService1)
+            Return RctDataFn.AddBRVOUMDR(RctData, RctData.Det, DbService1)
         Catch
             MsgBox(Err.Description)
             Throw
         End Try
-    End Sub
+    End Function
 
 End Class
 End Namespace

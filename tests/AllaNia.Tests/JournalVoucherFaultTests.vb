@@ -1,7 +1,8 @@
 Imports allaNia
 
-''' <summary>The branch-wise journals (Transactions > Branchwise Journal Voucher, and its MCR and MDR forms),
-''' a voucher typed into the grid, saved, and opened again by its number.</summary>
+''' <summary>The branch-wise journals (Transactions > Branchwise Journal Voucher, and its MCR and MDR forms)
+''' and the branch-wise MCR and MDR vouchers: a voucher typed into the grid, saved, and opened again by its
+''' number, or kept on screen when the service cannot save it.</summary>
 Public Class JournalVoucherFaultTests
     ''' <summary>A remark longer than the 100 characters the grid shows, kept on a voucher's second line.</summary>
     Private Shared ReadOnly LongRemark As String = New String("R"c, 60) & New String("Z"c, 70)
@@ -147,6 +148,35 @@ Public Class JournalVoucherFaultTests
                            Type(g, 0, "AcCode", "C001")
                            Type(g, 0, "Branch", "T67")
                            Type(g, 0, "CrAmount", "25")
+                           f.TxtNar.Text = "T75 NARRATION"
+                           ' The service cannot be reached while saving.
+                           Dim url = m_URL
+                           m_URL = "http://127.0.0.1:9/DBService.asmx"
+                           Try
+                               f.CmdSave.PerformClick()
+                           Finally
+                               m_URL = url
+                           End Try
+                           Assert.Equal("C001", Convert.ToString(f.GridView2.GetRowCellValue(0, "AcCode")))
+                           Assert.Equal("T75 NARRATION", f.TxtNar.Text)
+                           Assert.True(f.CmdSave.Enabled)
+                           f.Close()
+                       End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub A_branchwise_MDR_voucher_the_service_fails_to_save_stays_on_screen()
+        RunWithin(120, Sub()
+                           Dim m = Admin()
+                           Dim f = OpenFrom(Of BRMDRVOUXgrid)(m.BranchwiseVoucher)
+                           Branch()
+                           f.Txtvou.Select()
+                           TypeIn(f.TxtCode, "CASH")
+                           f.TxtBc.Text = "HO"
+                           Dim g = Inner(f.GridControl2)
+                           Type(g, 0, "AcCode", "C001")
+                           Type(g, 0, "Branch", "T67")
+                           Type(g, 0, "DrAmount", "25")
                            f.TxtNar.Text = "T75 NARRATION"
                            ' The service cannot be reached while saving.
                            Dim url = m_URL
