@@ -98,11 +98,12 @@ Partial Public Class BrJVXgrid
                 End If
             Next Ro
             CmdSave.Enabled = False
-            Call SaveData() : ClearAll() : Txtvou.Focus()
+            If Not SaveData() Then CmdSave.Enabled = True : Exit Sub
+            ClearAll() : Txtvou.Focus()
         Catch : CmdSave.Enabled = True : End Try
     End Sub
 
-    Private Sub SaveData()
+    Private Function SaveData() As Boolean
         Try
             Dim StringWriter As New IO.StringWriter
             Dim Det As New DataTable
@@ -142,12 +143,12 @@ Partial Public Class BrJVXgrid
             RctData.Ledt = Format(dtpdt.Value, "yyyy-MM-dd")
             RctData.Vouno = Val(Txtvou.Text)
             RctData.Det = StringWriter.ToString
-            RctDataFn.AddMJV(RctData, RctData.Det, DbService1)
+            Return RctDataFn.AddMJV(RctData, RctData.Det, DbService1)
         Catch
             MsgBox(Err.Description)
             Throw
         End Try
-    End Sub
+    End Function
 
     Public Sub scatter()
         Try
