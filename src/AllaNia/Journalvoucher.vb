@@ -232,9 +232,9 @@ Public Class Journalvoucher
                 Exit Sub
             End If
             ' Save is disabled before saving so a second click cannot send the voucher twice.
-            ' ClearAll enables it again according to m_JvRight.
+            ' After a save, ClearAll enables it again according to m_JvRight.
             CmdSave.Enabled = False
-            SaveData()
+            If Not SaveData() Then CmdSave.Enabled = True : Exit Sub
             ClearAll()
             Txtvou.Focus()
         Catch
@@ -244,7 +244,7 @@ Public Class Journalvoucher
 #End Region
 
 #Region "savedata"
-    Private Sub SaveData()
+    Private Function SaveData() As Boolean
         Dim Dt As Date
         Try
             Dim Writer As New StringWriter
@@ -301,7 +301,7 @@ Public Class Journalvoucher
             SpDt.WriteXml(Writer)
             If Len(Trim(TxtBc.Text)) = 0 Then
                 MessageBox.Show("Branch  Blank ! Cannot Save")
-                Exit Sub
+                Exit Function
             End If
             Calc_Total()
             ' VouExists comes from the last GetJv, so editdata 1 marks a save over a loaded
@@ -318,12 +318,12 @@ Public Class Journalvoucher
             RctData.Ledt = Format(dtpdt.Value, "yyyy-MM-dd")
             RctData.Vouno = Val(Txtvou.Text)
             RctData.Det = Writer.ToString
-            RctDataFn.AddJv(RctData, RctData.Det, DbService1)
+            Return RctDataFn.AddJv(RctData, RctData.Det, DbService1)
         Catch
             MsgBox(Err.Description)
             Throw
         End Try
-    End Sub
+    End Function
 #End Region
 
 #Region "scatter"
