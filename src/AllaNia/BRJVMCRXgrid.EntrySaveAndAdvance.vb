@@ -679,7 +679,7 @@ Partial Public Class BRJVMCRXgrid
             ' Totals are recomputed before saving so the saved and printed figures match the grid.
             Calc_Total()
             If CmdSave.Enabled = True Then
-                SaveData()
+                If Not SaveData() Then Exit Sub
             End If
             Dim Printpre As New Rpt_Viewer
             Dim rptdoc As New CrystalDecisions.CrystalReports.Engine.ReportDocument

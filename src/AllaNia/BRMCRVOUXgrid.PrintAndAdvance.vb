@@ -93,7 +93,7 @@ Partial Public Class BRMCRVOUXgrid
             ' saving is disabled.
             Calc_Total()
             If CmdSave.Enabled = True Then
-                SaveData()
+                If Not SaveData() Then Exit Sub
             End If
 
             Dim rptViewer As Rpt_Viewer = New Rpt_Viewer

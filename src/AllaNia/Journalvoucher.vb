@@ -1200,7 +1200,7 @@ NextBill:   Next
             ' Printing saves first only when saving is allowed, then prints the stored voucher by
             ' its number and starts a new one.
             If CmdSave.Enabled = True Then
-                SaveData()
+                If Not SaveData() Then Exit Sub
             End If
             Dim dta As New Rpt_Viewer
             Dim reportDocument1 As New CrystalDecisions.CrystalReports.Engine.ReportDocument
