@@ -183,9 +183,9 @@ Partial Public Class BRPaymentvoucher
             ' Disabled before saving so a second click cannot submit twice; it is re-enabled
             ' here only when the save fails.
             CmdSave.Enabled = False
-            Call SaveData()
-            ' SaveData reports its own errors and rethrows them, so ClearAll runs only when the
-            ' save went through.
+            If Not SaveData() Then CmdSave.Enabled = m_MPvRight : Exit Sub
+            ' SaveData reports its own errors and rethrows them, and answers False when the service
+            ' did not save, so ClearAll runs only when the save went through.
             Call ClearAll()
 
             Txtvou.Focus()
@@ -194,7 +194,7 @@ Partial Public Class BRPaymentvoucher
         End Try
     End Sub
 
-    Private Sub SaveData()
+    Private Function SaveData() As Boolean
         Dim Det As StringWriter
         Dim Mcol As StringWriter
         Dim DtSp As DataTable
@@ -248,11 +248,11 @@ Partial Public Class BRPaymentvoucher
 
             If Len(Trim(TxtCode.Text)) = 0 Then
                 MessageBox.Show("Code Blank ! Cannot Save")
-                Exit Sub
+                Exit Function
             End If
             If Len(Trim(TxtBc.Text)) = 0 Then
                 MessageBox.Show("Branch  Blank ! Cannot Save")
-                Exit Sub
+                Exit Function
             End If
 
             Call Calc_Total()
@@ -289,13 +289,13 @@ Partial Public Class BRPaymentvoucher
             ' A non-numeric voucher number becomes 0.
             RctData.Vouno = Val(Txtvou.Text)
             RctData.Det = Det.ToString
-            Call RctDataFn.AddMPayVou(RctData, RctData.Det, DbService1)
+            Return RctDataFn.AddMPayVou(RctData, RctData.Det, DbService1)
 
         Catch ex As Exception
             MsgBox(Err.Description)
             Throw
         End Try
-    End Sub
+    End Function
 
     Private Sub Fill_BillBack(ByVal slno As Integer, ByVal Code As String, ByVal Acid As Double, ByVal brid As Double)
         Try

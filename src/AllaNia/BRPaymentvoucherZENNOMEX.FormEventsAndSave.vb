@@ -226,8 +226,8 @@ Partial Public Class BRPaymentvoucherZENNOMEX
             Next
             ' Disabling Save first blocks a second click while the service call is running.
             CmdSave.Enabled = False
-            ' SaveData reports its errors and passes them on, so ClearAll runs only after a successful save.
-            SaveData()
+            ' SaveData reports its errors and passes them on, and answers False when the service did not save, so ClearAll runs only after a successful save.
+            If Not SaveData() Then CmdSave.Enabled = m_MRvRight : Exit Sub
             ClearAll()
 
             Txtvou.Focus()
@@ -237,7 +237,7 @@ Partial Public Class BRPaymentvoucherZENNOMEX
     End Sub
 
 
-    Private Sub SaveData()
+    Private Function SaveData() As Boolean
 
         Try
             Dim Wr As StringWriter = New StringWriter()
@@ -283,12 +283,12 @@ Partial Public Class BRPaymentvoucherZENNOMEX
             Dim Xo As New StringWriter()
             If Len(Trim(TxtCode.Text)) = 0 Then
                 MessageBox.Show("Code Blank ! Cannot Save")
-                Exit Sub
+                Exit Function
             End If
 
             If Len(Trim(TxtBc.Text)) = 0 Then
                 MessageBox.Show("Branch  Blank ! Cannot Save")
-                Exit Sub
+                Exit Function
             End If
 
             Calc_Total()
@@ -329,14 +329,14 @@ Partial Public Class BRPaymentvoucherZENNOMEX
             RctData.LeAmt = Val(TxtAmt.Text)
 
             ' A single call sends the header fields together with the line details as XML in Det.
-            RctDataFn.AddMPAYVouZENNOMEX(RctData, RctData.Det, DbService1)
+            Return RctDataFn.AddMPAYVouZENNOMEX(RctData, RctData.Det, DbService1)
 
 
         Catch ex As Exception
             MsgBox(Err.Description)
             Throw
         End Try
-    End Sub
+    End Function
 
 End Class
 End Namespace

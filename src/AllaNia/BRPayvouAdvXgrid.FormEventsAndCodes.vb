@@ -181,7 +181,7 @@ Partial Public Class BRPayvouAdvXgrid
             ' voucher.
             CmdSave.Enabled = False
 
-            SaveData()
+            If Not SaveData() Then CmdSave.Enabled = m_MPvRightZENNOMEX : Exit Sub
             ClearAll()
             Txtvou.Focus()
         Catch ex As Exception

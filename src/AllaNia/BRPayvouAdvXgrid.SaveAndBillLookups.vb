@@ -9,7 +9,7 @@ Partial Public Class BRPayvouAdvXgrid
     ''' This builds the voucher lines as XML from the grid, checks the code and branch, and passes
     ''' the header and lines to the data service. Any exception goes back to the caller, which shows it.
     ''' </summary>
-    Private Sub SaveData()
+    Private Function SaveData() As Boolean
         Try
 
             Dim Xsm, Xsd As Integer
@@ -68,13 +68,13 @@ Partial Public Class BRPayvouAdvXgrid
             If Len(Trim(TxtCode.Text)) = 0 Then
 
                 Dim result As DialogResult = MessageBox.Show("Code Blank ! Cannot Save")
-                Exit Sub
+                Exit Function
             End If
 
             If Len(Trim(TxtBc.Text)) = 0 Then
 
                 Dim result As DialogResult = MessageBox.Show("Branch  Blank ! Cannot Save")
-                Exit Sub
+                Exit Function
             End If
             ' The total must be recalculated before LblTotal is read.
             Calc_Total()
@@ -117,11 +117,11 @@ Partial Public Class BRPayvouAdvXgrid
             ' This replaces the total assigned earlier, so the amount passed to the service is the
             ' one in TxtAmt.
             RctData.LeAmt = Val(TxtAmt.Text)
-            RctDataFn.AddMPAYVouZENNOMEX(RctData, RctData.Det, DbService1)
+            Return RctDataFn.AddMPAYVouZENNOMEX(RctData, RctData.Det, DbService1)
         Catch
             Throw
         End Try
-    End Sub
+    End Function
     'Bills grid handle
 
     Private Sub Fill_BillBack(ByVal slno As Integer, ByVal Code As String, ByVal Acid As Double, ByVal brid As Double)

@@ -206,7 +206,7 @@ Partial Public Class BRPayvouXgrid
             ' Save is disabled before SaveData runs, so a second click cannot save the same
             ' voucher twice. It is re-enabled here only when the save fails.
             CmdSave.Enabled = False
-            SaveData()
+            If Not SaveData() Then CmdSave.Enabled = m_MPvRight : Exit Sub
             ClearAll()
             Txtvou.Focus()
         Catch ex As Exception

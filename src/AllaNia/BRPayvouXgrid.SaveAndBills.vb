@@ -6,7 +6,7 @@ Namespace allaNia
 Partial Public Class BRPayvouXgrid
     Inherits System.Windows.Forms.Form
 
-    Private Sub SaveData()
+    Private Function SaveData() As Boolean
         Try
 
             Dim str As New IO.StringWriter
@@ -66,10 +66,10 @@ Partial Public Class BRPayvouXgrid
             ' The detail XML is built before these checks, so a blank code or branch stops the
             ' save with nothing stored.
             If Len(Trim(TxtCode.Text)) = 0 Then
-                MessageBox.Show("Code Blank ! Cannot Save") : Exit Sub
+                MessageBox.Show("Code Blank ! Cannot Save") : Exit Function
             End If
             If Len(Trim(TxtBc.Text)) = 0 Then
-                MessageBox.Show("Branch  Blank ! Cannot Save") : Exit Sub
+                MessageBox.Show("Branch  Blank ! Cannot Save") : Exit Function
             End If
             ' Totals are recalculated first because the voucher amount is read from LblTotal.
             Calc_Total()
@@ -102,12 +102,12 @@ Partial Public Class BRPayvouXgrid
             RctData.Det = str.ToString
             RctData.Rc = Trim(TxtRc.Text)
 
-            RctDataFn.AddMPayVou(RctData, RctData.Det, DbService1)
+            Return RctDataFn.AddMPayVou(RctData, RctData.Det, DbService1)
 
         Catch
             Throw
         End Try
-    End Sub
+    End Function
     Private Sub Fill_BillBack(ByVal slno As Integer, ByVal Code As String, ByVal Acid As Double, ByVal brid As Double)
         Try
             ' The tag is "Y" while adjustments are written and is cleared only after the loop

@@ -193,7 +193,7 @@ Partial Public Class ContraXgrid
                 End If
             Next
             CmdSave.Enabled = False
-            Call SaveData()
+            If Not SaveData() Then CmdSave.Enabled = m_ContraRight : Exit Sub
             Call ClearAll()
             Txtvou.Focus()
         Catch
@@ -202,7 +202,7 @@ Partial Public Class ContraXgrid
         End Try
     End Sub
 
-    Private Sub SaveData()
+    Private Function SaveData() As Boolean
         Try
             Dim SWDet As New StringWriter
             Dim SpDt1 As New DataTable
@@ -261,8 +261,8 @@ Partial Public Class ContraXgrid
 
             Dim SWdel As New System.IO.StringWriter
 
-            If VB.Len(VB.Trim(TxtCode.Text)) = 0 Then MessageBox.Show("Code Blank ! Cannot Save") : Exit Sub
-            If VB.Len(VB.Trim(TxtBc.Text)) = 0 Then MessageBox.Show("Branch  Blank ! Cannot Save") : Exit Sub
+            If VB.Len(VB.Trim(TxtCode.Text)) = 0 Then MessageBox.Show("Code Blank ! Cannot Save") : Exit Function
+            If VB.Len(VB.Trim(TxtBc.Text)) = 0 Then MessageBox.Show("Branch  Blank ! Cannot Save") : Exit Function
 
             ' The header amount comes from LblTotal, so the total is recalculated just before it
             ' is read.
@@ -280,12 +280,12 @@ Partial Public Class ContraXgrid
             ' Val turns a non-numeric voucher number into 0.
             RctData.Vouno = Val(Txtvou.Text) : RctData.Det = SWDet.ToString
 
-            RctDataFn.AddCONTRAVou(RctData, RctData.Det, DbService1)
+            Return RctDataFn.AddCONTRAVou(RctData, RctData.Det, DbService1)
 
         Catch
             ' Errors are passed on, so the caller shows them and stops after a failed save.
             Throw
         End Try
-    End Sub
+    End Function
 End Class
 End Namespace

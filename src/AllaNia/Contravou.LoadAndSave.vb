@@ -131,15 +131,17 @@ Partial Public Class Contravou
                 End If
             Next
             ' Me.Enabled is True while the form is in use, so Save is switched off before SaveData
-            ' runs. SaveData passes its errors on, so a failed save is shown here and the voucher
-            ' stays on screen.
-            CmdSave.Enabled = Not Me.Enabled : SaveData() : ClearAll() : Txtvou.Focus()
+            ' runs. SaveData passes its errors on, so a failed save is shown here, and answers False
+            ' when the service did not save; either way the voucher stays on screen.
+            CmdSave.Enabled = Not Me.Enabled
+            If Not SaveData() Then CmdSave.Enabled = m_ContraRight : Exit Sub
+            ClearAll() : Txtvou.Focus()
         Catch
             MsgBox(Err.Description)
             CmdSave.Enabled = m_ContraRight
         End Try
     End Sub
-    Private Sub SaveData()
+    Private Function SaveData() As Boolean
         Try
             Dim NIntCtr As Integer, SwStr As New StringWriter, Rs As New DataTable, Sw As New StringWriter
             SpDt = New DataTable : SpDt.Clear()
@@ -173,8 +175,8 @@ Partial Public Class Contravou
             ' service.
             SpDt.TableName = "Table"
             Call SpDt.WriteXml(Sw, True)
-            If Len(Trim(TxtCode.Text)) = 0 Then MessageBox.Show("Code Blank ! Cannot Save") : Exit Sub
-            If Len(Trim(TxtBc.Text)) = 0 Then MessageBox.Show("Branch  Blank ! Cannot Save") : Exit Sub
+            If Len(Trim(TxtCode.Text)) = 0 Then MessageBox.Show("Code Blank ! Cannot Save") : Exit Function
+            If Len(Trim(TxtBc.Text)) = 0 Then MessageBox.Show("Branch  Blank ! Cannot Save") : Exit Function
             Calc_Total()
             RctData.Accod = Trim(Me.TxtCode.Text)
             RctData.Acid = Val(TxtCode.Tag)
@@ -206,11 +208,11 @@ Partial Public Class Contravou
             RctData.Lechn = Trim(TxtChn.Text)
             RctData.Vouno = Val(Txtvou.Text)
             RctData.Det = Sw.ToString
-            RctDataFn.AddCONTRAVou(RctData, RctData.Det, DbService1)
+            Return RctDataFn.AddCONTRAVou(RctData, RctData.Det, DbService1)
         Catch exp As Exception
             Throw
         End Try
-    End Sub
+    End Function
     Private Sub Fill_BillBack(ByVal slno As Integer, ByVal Code As String, ByVal Acid As Double, ByVal brid As Double)
         Dim Row As System.Windows.Forms.DataGridViewRow
         Try

@@ -250,7 +250,9 @@ Partial Public Class Paymentvoucher
                 Exit Sub
             End If
 
-            CmdSave.Enabled = False : Call SaveData() : ClearAll() : Txtvou.Focus()
+            CmdSave.Enabled = False
+            If Not SaveData() Then CmdSave.Enabled = m_PvRight : Exit Sub
+            ClearAll() : Txtvou.Focus()
 
         Catch
             MsgBox(Err.Description)
@@ -258,7 +260,7 @@ Partial Public Class Paymentvoucher
         End Try
     End Sub
 
-    Private Sub SaveData()
+    Private Function SaveData() As Boolean
         Try
             Dim sw As StringWriter = New StringWriter
             Dim ldate As DateTime
@@ -312,10 +314,10 @@ Partial Public Class Paymentvoucher
             SpDt.TableName = "Table"
             SpDt.WriteXml(sw)
             If Len(Trim(TxtCode.Text)) = 0 Then
-                MessageBox.Show("Code Blank ! Cannot Save") : Exit Sub
+                MessageBox.Show("Code Blank ! Cannot Save") : Exit Function
             End If
             If Len(Trim(TxtBc.Text)) = 0 Then
-                MessageBox.Show("Branch  Blank ! Cannot Save") : Exit Sub
+                MessageBox.Show("Branch  Blank ! Cannot Save") : Exit Function
             End If
             Call Calc_Total()
 
@@ -356,11 +358,11 @@ Partial Public Class Paymentvoucher
             RctData.Vouno = Val(Txtvou.Text)
             RctData.Det = sw.ToString
 
-            RctDataFn.AddPayVou(RctData, RctData.Det, DbService1)
+            Return RctDataFn.AddPayVou(RctData, RctData.Det, DbService1)
         Catch
             Throw
         End Try
-    End Sub
+    End Function
 
 
     Private Sub Fill_BillBack(slno As Integer, Code As String, Acid As Double)
