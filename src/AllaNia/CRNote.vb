@@ -130,7 +130,7 @@ Public Class CRNote
         End Try
     End Sub
   
-    Private Sub SaveData()
+    Private Function SaveData() As Boolean
         Dim str As New System.IO.StringWriter
         Dim writer As New System.IO.StringWriter
         Try
@@ -142,7 +142,7 @@ Public Class CRNote
 
             If Len(Trim(txtcode.Text)) = 0 Then
                 MessageBox.Show("Code Blank ! Cannot Save")
-                Exit Sub
+                Exit Function
             End If
             ' The total is recalculated before being read, so the header amount matches the rows
             ' being sent.
@@ -174,13 +174,13 @@ Public Class CRNote
             RctData.Det = str.ToString
 
 
-            RctDataFn.AddOCRVou(RctData, RctData.Det, Me.DbService1)
+            Return RctDataFn.AddOCRVou(RctData, RctData.Det, Me.DbService1)
 
 
         Catch ex As Exception
             Throw
         End Try
-    End Sub
+    End Function
 
     Private Sub CmdSave_Click_1(sender As System.Object, e As System.EventArgs) Handles CmdSave.Click
         Try
@@ -204,7 +204,7 @@ Public Class CRNote
                 End If
             End If
            
-            Call SaveData()
+            If Not SaveData() Then Exit Sub
             Call ClearAll()
             TxtVou.Focus()
         Catch ex As Exception

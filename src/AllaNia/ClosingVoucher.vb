@@ -139,7 +139,7 @@ Public Class ClosingVoucher
                 Exit Sub
             End If
             CmdSave.Enabled = False
-            SaveData()
+            If Not SaveData() Then CmdSave.Enabled = True : Exit Sub
             ClearAll()
             Txtvou.Focus()
         Catch
@@ -148,7 +148,7 @@ Public Class ClosingVoucher
 #End Region
 
 #Region "savedata"
-    Private Sub SaveData()
+    Private Function SaveData() As Boolean
         Try
             Dim Writer As New StringWriter
             SpDt = New DataTable
@@ -185,11 +185,11 @@ Public Class ClosingVoucher
             RctData.Ledt = dtpdt.Value.Date
             RctData.Vouno = Val(Txtvou.Text)
             RctData.Det = Writer.ToString
-            RctDataFn.AddCLVou(RctData, RctData.Det, DbService1)
+            Return RctDataFn.AddCLVou(RctData, RctData.Det, DbService1)
         Catch
             MsgBox(Err.Description)
         End Try
-    End Sub
+    End Function
 #End Region
 
 #Region "scatter"

@@ -141,7 +141,7 @@ Public Class DRNote
     ''' The grid rows are serialised as XML under the table name "Table" and passed as Det. This
     ''' happens before the code check, so the grid must already be bound to a DataTable.
     ''' </summary>
-    Private Sub SaveData()
+    Private Function SaveData() As Boolean
         Dim DtStr As New StringWriter
         Dim writer As New StringWriter
         Try
@@ -150,7 +150,7 @@ Public Class DRNote
             M_VehRDt.WriteXml(DtStr)
 
 
-            If Len(Trim(txtcode.Text)) = 0 Then MessageBox.Show("Code Blank ! Cannot Save") : Exit Sub
+            If Len(Trim(txtcode.Text)) = 0 Then MessageBox.Show("Code Blank ! Cannot Save") : Exit Function
 
             ' The total is recalculated before LeAmt is read, so the stored amount matches the
             ' current rows.
@@ -183,12 +183,12 @@ Public Class DRNote
             RctData.Leopc = Trim(RnullS(DgvVehicle.Item(1, 0).Value))
             RctData.Vouno = Val(TxtVou.Text)
             RctData.Det = DtStr.ToString
-            RctDataFn.AddODRVou(RctData, RctData.Det, Me.DbService1)
+            Return RctDataFn.AddODRVou(RctData, RctData.Det, Me.DbService1)
 
         Catch ex As Exception
             Throw
         End Try
-    End Sub
+    End Function
     Private Sub CmdSave_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CmdSave.Click
         Try
             If Len(Trim(txtcode.Text)) = 0 Then MessageBox.Show("Code Blank ! Cannot Save") : Exit Sub
@@ -203,9 +203,9 @@ Public Class DRNote
 
                 End If
             End If
-            ' SaveData passes its errors up, so ClearAll and the refocus run only after a
-            ' successful save.
-            SaveData()
+            ' SaveData passes its errors up and answers False when the service did not save, so
+            ' ClearAll and the refocus run only after a successful save.
+            If Not SaveData() Then Exit Sub
             ClearAll()
             TxtVou.Focus()
         Catch

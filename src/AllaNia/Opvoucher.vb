@@ -192,7 +192,7 @@ Public Class Opvoucher
                 dtpdt.Focus()
                 Exit Sub
             End If
-            SaveData()
+            If Not SaveData() Then Exit Sub
             ClearAll()
             Txtvou.Focus()
         Catch ex As Exception
@@ -204,7 +204,7 @@ Public Class Opvoucher
     ''' Sends the grid as an XML table together with the header fields. Values passed to Rows.Add
     ''' must follow the column order declared below.
     ''' </summary>
-    Private Sub SaveData()
+    Private Function SaveData() As Boolean
         Try
             Dim xmlSW As New StringWriter()
             Dim ds As New DataTable
@@ -246,7 +246,7 @@ Public Class Opvoucher
             SpDt.WriteXml(xmlSW)
             If Len(Trim(TxtBc.Text)) = 0 Then
                 MessageBox.Show("Branch  Blank ! Cannot Save")
-                Exit Sub
+                Exit Function
             End If
             Calc_Total()
 
@@ -265,7 +265,7 @@ Public Class Opvoucher
             RctData.Vouno = Val(Txtvou.Text)
             RctData.Det = xmlSW.ToString
 
-            RctDataFn.AddOpVou(RctData, RctData.Det, DbService1)
+            Return RctDataFn.AddOpVou(RctData, RctData.Det, DbService1)
 
         Catch
             MsgBox(Err.Description)
@@ -273,7 +273,7 @@ Public Class Opvoucher
         End Try
 
 
-    End Sub
+    End Function
 
     ''' <summary>
     ''' Each SpDt row is written into the last grid row and a new row is added, so the grid always

@@ -17,6 +17,28 @@ Public Class ReceiptAndMasterFaultTests
         Return String.Join(",", Q("select le_cod from ledger where le_vtyp='" & vtyp & "' and le_vn=" & vn & " order by le_sn").Rows.Cast(Of DataRow)().Select(Function(r) Trim(CStr(r(0)))))
     End Function
 
+    ''' <summary>Enters a note for party with one line and a narration, clicks Save while the service
+    ''' cannot be reached, and checks that the note is still on screen with Save on.</summary>
+    Private Shared Sub StaysOnScreen(vou As TextBox, code As TextBox, bc As TextBox, g As DataGridView, nar As TextBox, save As Button, party As String)
+        vou.Select()
+        Leave(vou)
+        TypeIn(code, party)
+        TypeIn(bc, "HO")
+        Type(g, 0, "le_cod", "V9NL")
+        Type(g, 0, "le_amt", "40")
+        nar.Text = "T75 NOTE"
+        Dim url = m_URL
+        m_URL = "http://127.0.0.1:9/DBService.asmx"
+        Try
+            save.PerformClick()
+        Finally
+            m_URL = url
+        End Try
+        Assert.Equal("V9NL", Trim(Convert.ToString(g.Rows(0).Cells("le_cod").Value)))
+        Assert.Equal("T75 NOTE", nar.Text)
+        Assert.True(save.Enabled)
+    End Sub
+
     <Fact>
     Public Sub Debit_note_a_code_picked_with_its_name_is_posted_as_the_bare_code()
         Ui.Run(Sub()
@@ -35,6 +57,28 @@ Public Class ReceiptAndMasterFaultTests
                    Account("V9NL", "V9 NOTE LINE", "PU")
                    Dim f = OpenFrom(Of CRNote)(m.Crnote)
                    Assert.Equal("C001,V9NL", PostedCodes(f.TxtVou, f.txtcode, f.txtBc, f.DgvVehicle, f.CmdSave, "OC", "C001"))
+                   f.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub A_debit_note_the_service_fails_to_save_stays_on_screen()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Account("V9NL", "V9 NOTE LINE", "PU")
+                   Dim f = OpenFrom(Of DRNote)(m.DrNote)
+                   StaysOnScreen(f.TxtVou, f.txtcode, f.txtBc, f.DgvVehicle, f.TxtNar, f.CmdSave, "S001")
+                   f.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub A_credit_note_the_service_fails_to_save_stays_on_screen()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Account("V9NL", "V9 NOTE LINE", "PU")
+                   Dim f = OpenFrom(Of CRNote)(m.Crnote)
+                   StaysOnScreen(f.TxtVou, f.txtcode, f.txtBc, f.DgvVehicle, f.TxtNar, f.CmdSave, "C001")
                    f.Close()
                End Sub)
     End Sub

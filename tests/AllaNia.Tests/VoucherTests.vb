@@ -59,6 +59,51 @@ Public Class VoucherTests
     End Sub
 
     <Fact>
+    Public Sub A_closing_stock_entry_the_service_fails_to_save_stays_on_screen()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Dim f = OpenFrom(Of ClosingVoucher)(m.Closing_Stoc_Entry)
+                   f.Txtvou.Select()
+                   Cell(f.KtFlex1, 1, 1, "BANK1")
+                   Cell(f.KtFlex1, 1, 4, "270")
+                   Cell(f.KtFlex1, 2, 1, "CASH")
+                   Cell(f.KtFlex1, 2, 5, "270")
+                   f.TxtNar.Text = "T75 CLOSING"
+                   ' The service cannot be reached while saving.
+                   f.DbService1.Url = "http://127.0.0.1:9/"
+                   f.CmdSave.PerformClick()
+                   Assert.Equal("BANK1", f.KtFlex1.get_TextMatrix(1, 1))
+                   Assert.Equal("T75 CLOSING", f.TxtNar.Text)
+                   Assert.True(f.CmdSave.Enabled)
+                   f.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub An_opening_voucher_the_service_does_not_save_stays_on_screen()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   Dim f = OpenFrom(Of Opvoucher)(m.Opening_Voucher)
+                   f.Txtvou.Select()
+                   Cell(f.KtFlex1, 1, 1, "BANK1")
+                   Cell(f.KtFlex1, 1, 4, "280")
+                   f.TxtNar.Text = "T75 OPENING"
+                   ' The service answers that it did not save: it is sent a company it does not hold.
+                   Dim cons = m_Constring
+                   m_Constring = "Initial Catalog=t75_no_such_company"
+                   Try
+                       f.CmdSave.PerformClick()
+                   Finally
+                       m_Constring = cons
+                   End Try
+                   Assert.Equal("BANK1", f.KtFlex1.get_TextMatrix(1, 1))
+                   Assert.Equal("T75 OPENING", f.TxtNar.Text)
+                   Assert.True(f.CmdSave.Enabled)
+                   f.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub A_cash_receipt_posts_cash_debit_and_the_customer_credit()
         Ui.Run(Sub()
                    Dim m = Admin()
