@@ -171,7 +171,7 @@ Partial Public Class BRPaymentvoucher
                 End If
             Next
             ' The voucher is saved before it is read back by number for the report.
-            If CmdSave.Enabled Then SaveData()
+            If CmdSave.Enabled AndAlso Not SaveData() Then Exit Sub
 
             Rview = New Rpt_Viewer
             rptDoc = New CrystalDecisions.CrystalReports.Engine.ReportDocument

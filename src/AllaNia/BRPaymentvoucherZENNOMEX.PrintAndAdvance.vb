@@ -40,7 +40,7 @@ Partial Public Class BRPaymentvoucherZENNOMEX
             Calc_Total()
             ' The save runs only while CmdSave is enabled. Otherwise the report prints only what
             ' is already stored under the voucher number.
-            If CmdSave.Enabled = True Then SaveData()
+            If CmdSave.Enabled = True AndAlso Not SaveData() Then Exit Sub
             VRPT = New Rpt_Viewer
             MyRpt = New CrystalDecisions.CrystalReports.Engine.ReportDocument
             RPTDT = New DataTable

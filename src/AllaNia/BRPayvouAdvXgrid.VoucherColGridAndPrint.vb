@@ -275,7 +275,7 @@ Partial Public Class BRPayvouAdvXgrid
             ' so view-only vouchers still print.
             Calc_Total()
             If CmdSave.Enabled = True Then
-                SaveData()
+                If Not SaveData() Then Exit Sub
             End If
             Dim aRpt As New Rpt_Viewer
             Dim aReport As New CrystalDecisions.CrystalReports.Engine.ReportDocument

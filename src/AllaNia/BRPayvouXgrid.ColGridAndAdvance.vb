@@ -187,7 +187,7 @@ Partial Public Class BRPayvouXgrid
             Calc_Total()
             ' Data is saved only when saving is allowed. The report is then loaded by voucher
             ' number through the service, not from the screen.
-            If CmdSave.Enabled = True Then SaveData()
+            If CmdSave.Enabled = True AndAlso Not SaveData() Then Exit Sub
             Dim Rview As New Rpt_Viewer
             Dim Rpt As New ReportDocument
             Dim DtView As New DataTable

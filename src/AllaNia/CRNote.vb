@@ -1210,7 +1210,7 @@ Nextrec:
             End If
             ' The voucher is saved before printing. The report data is then read back from the
             ' service by voucher number, so the printout reflects what was stored.
-            Call SaveData()
+            If Not SaveData() Then Exit Sub
             Dim Objrptviewer As New Rpt_Viewer
             Dim ObjReport As New CrystalDecisions.CrystalReports.Engine.ReportDocument
             Dim dt_HD As New DataTable

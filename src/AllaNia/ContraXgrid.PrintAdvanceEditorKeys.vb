@@ -74,7 +74,7 @@ Partial Public Class ContraXgrid
             ' Totals are recalculated before saving. The save runs only while the Save button is
             ' enabled; otherwise the voucher is printed without saving.
             Calc_Total()
-            If CmdSave.Enabled = True Then SaveData()
+            If CmdSave.Enabled = True AndAlso Not SaveData() Then Exit Sub
 
             Dim V As New Rpt_Viewer
             Dim RptObj As New CrystalDecisions.CrystalReports.Engine.ReportDocument()

@@ -142,7 +142,7 @@ Namespace allaNia
                 Calc_Total()
 
                 ' The report reads the voucher back by number, so it shows what was saved.
-                If CmdSave.Enabled = True Then SaveData()
+                If CmdSave.Enabled = True AndAlso Not SaveData() Then Exit Sub
                 Dim RV As Rpt_Viewer = New Rpt_Viewer
                 Dim CrReport As CrystalDecisions.CrystalReports.Engine.ReportDocument = New CrystalDecisions.CrystalReports.Engine.ReportDocument
 

@@ -1162,9 +1162,9 @@ NxRec:
                 End If
             End If
 
-            ' Printing saves first, and the report reads the stored voucher from the service. The
-            ' form is then cleared like after Save.
-            SaveData()
+            ' Printing saves first, and the report reads the stored voucher from the service. A
+            ' refused save stops here; after a save the form is cleared like after Save.
+            If Not SaveData() Then Exit Sub
             Dim Rpt_Viewer As New Rpt_Viewer
             Dim cryRpt As New CrystalDecisions.CrystalReports.Engine.ReportDocument
             Dim vouDt As New DataTable

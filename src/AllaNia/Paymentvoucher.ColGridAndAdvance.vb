@@ -133,7 +133,7 @@ Partial Public Class Paymentvoucher
             End If
             ' The report reads the voucher back through the service by number, so unsaved edits
             ' are stored first.
-            If Me.CmdSave.Enabled = True Then SaveData()
+            If Me.CmdSave.Enabled = True AndAlso Not SaveData() Then Exit Sub
             Dim RPT As New Rpt_Viewer
             Dim rptDoc As New CrystalDecisions.CrystalReports.Engine.ReportDocument
             Dim dthead As New DataTable
