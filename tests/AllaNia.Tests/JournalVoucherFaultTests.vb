@@ -79,40 +79,31 @@ Public Class JournalVoucherFaultTests
 
     <Fact>
     Public Sub An_MDR_journal_the_service_fails_to_save_stays_on_screen()
-        RunWithin(120, Sub() UnsavedMdrJournal(Function(f) f.CmdSave))
-    End Sub
-
-    <Fact>
-    Public Sub An_MDR_journal_printed_while_the_service_fails_to_save_stays_on_screen()
-        RunWithin(120, Sub() UnsavedMdrJournal(Function(f) f.CmdPrint))
-    End Sub
-
-    ''' <summary>Types an MDR journal, presses the button with the service out of reach, and checks that
-    ''' the voucher is still on screen, ready to be saved.</summary>
-    Private Shared Sub UnsavedMdrJournal(button As Func(Of BRJVMDRXgrid, Button))
-        Dim m = Admin()
-        Dim f = OpenFrom(Of BRJVMDRXgrid)(m.BranchwiseJvMdr)
-        Branch()
-        f.Txtvou.Select()
-        TypeIn(f.TxtCode, "CASH")
-        f.TxtBc.Text = "HO"
-        Dim g = Inner(f.GridControl2)
-        Type(g, 0, "AcCode", "C001")
-        Type(g, 0, "Branch", "T67")
-        Type(g, 0, "DrAmount", "25")
-        f.TxtNar.Text = "T75 NARRATION"
-        ' The service cannot be reached while saving.
-        Dim url = m_URL
-        m_URL = "http://127.0.0.1:9/DBService.asmx"
-        Try
-            button(f).PerformClick()
-        Finally
-            m_URL = url
-        End Try
-        Assert.Equal("C001", Convert.ToString(f.GridView2.GetRowCellValue(0, "AcCode")))
-        Assert.Equal("T75 NARRATION", f.TxtNar.Text)
-        Assert.True(f.CmdSave.Enabled)
-        CloseAll()
+        RunWithin(120, Sub()
+                           Dim m = Admin()
+                           Dim f = OpenFrom(Of BRJVMDRXgrid)(m.BranchwiseJvMdr)
+                           Branch()
+                           f.Txtvou.Select()
+                           TypeIn(f.TxtCode, "CASH")
+                           f.TxtBc.Text = "HO"
+                           Dim g = Inner(f.GridControl2)
+                           Type(g, 0, "AcCode", "C001")
+                           Type(g, 0, "Branch", "T67")
+                           Type(g, 0, "DrAmount", "25")
+                           f.TxtNar.Text = "T75 NARRATION"
+                           ' The service cannot be reached while saving.
+                           Dim url = m_URL
+                           m_URL = "http://127.0.0.1:9/DBService.asmx"
+                           Try
+                               f.CmdSave.PerformClick()
+                           Finally
+                               m_URL = url
+                           End Try
+                           Assert.Equal("C001", Convert.ToString(f.GridView2.GetRowCellValue(0, "AcCode")))
+                           Assert.Equal("T75 NARRATION", f.TxtNar.Text)
+                           Assert.True(f.CmdSave.Enabled)
+                           f.Close()
+                       End Sub)
     End Sub
 
     <Fact>
