@@ -34,14 +34,7 @@ Public Class ContraAndPaymentFaultTests
                    Type(g, 0, "Branch", "HO")
                    Type(g, 0, "CrAmount", "220")
                    f.TxtNar.Text = "T75 NARRATION"
-                   ' The service cannot be reached while saving.
-                   Dim url = m_URL
-                   m_URL = "http://127.0.0.1:9/DBService.asmx"
-                   Try
-                       f.CmdSave.PerformClick()
-                   Finally
-                       m_URL = url
-                   End Try
+                   SaveUnreachable(f.CmdSave)
                    Assert.Equal("CASH", Convert.ToString(f.GridView2.GetRowCellValue(0, "AcCode")))
                    Assert.Equal("T75 NARRATION", f.TxtNar.Text)
                    Assert.True(f.CmdSave.Enabled)
@@ -73,14 +66,7 @@ Public Class ContraAndPaymentFaultTests
                    If c.Txtvou.Focused Then Leave(c.Txtvou)
                    Ui.Until(Function() c.KtFlex1.get_TextMatrix(1, 1) = "CASH", 10)
                    c.TxtNar.Text = "T75 NARRATION"
-                   ' The service cannot be reached while saving.
-                   Dim url = m_URL
-                   m_URL = "http://127.0.0.1:9/DBService.asmx"
-                   Try
-                       c.CmdSave.PerformClick()
-                   Finally
-                       m_URL = url
-                   End Try
+                   SaveUnreachable(c.CmdSave)
                    Assert.Equal("CASH", c.KtFlex1.get_TextMatrix(1, 1).Trim())
                    Assert.Equal("T75 NARRATION", c.TxtNar.Text)
                    Assert.True(c.CmdSave.Enabled)

@@ -91,14 +91,7 @@ Public Class JournalVoucherFaultTests
                            Type(g, 0, "Branch", "T67")
                            Type(g, 0, "DrAmount", "25")
                            f.TxtNar.Text = "T75 NARRATION"
-                           ' The service cannot be reached while saving.
-                           Dim url = m_URL
-                           m_URL = "http://127.0.0.1:9/DBService.asmx"
-                           Try
-                               f.CmdSave.PerformClick()
-                           Finally
-                               m_URL = url
-                           End Try
+                           SaveUnreachable(f.CmdSave)
                            Assert.Equal("C001", Convert.ToString(f.GridView2.GetRowCellValue(0, "AcCode")))
                            Assert.Equal("T75 NARRATION", f.TxtNar.Text)
                            Assert.True(f.CmdSave.Enabled)
@@ -120,14 +113,7 @@ Public Class JournalVoucherFaultTests
                            Type(g, 0, "Branch", "T67")
                            Type(g, 0, "CrAmount", "25")
                            f.TxtNar.Text = "T75 NARRATION"
-                           ' The service cannot be reached while saving.
-                           Dim url = m_URL
-                           m_URL = "http://127.0.0.1:9/DBService.asmx"
-                           Try
-                               f.CmdSave.PerformClick()
-                           Finally
-                               m_URL = url
-                           End Try
+                           SaveUnreachable(f.CmdSave)
                            Assert.Equal("C001", Convert.ToString(f.GridView2.GetRowCellValue(0, "AcCode")))
                            Assert.Equal("T75 NARRATION", f.TxtNar.Text)
                            Assert.True(f.CmdSave.Enabled)
@@ -149,14 +135,7 @@ Public Class JournalVoucherFaultTests
                            Type(g, 0, "Branch", "T67")
                            Type(g, 0, "CrAmount", "25")
                            f.TxtNar.Text = "T75 NARRATION"
-                           ' The service cannot be reached while saving.
-                           Dim url = m_URL
-                           m_URL = "http://127.0.0.1:9/DBService.asmx"
-                           Try
-                               f.CmdSave.PerformClick()
-                           Finally
-                               m_URL = url
-                           End Try
+                           SaveUnreachable(f.CmdSave)
                            Assert.Equal("C001", Convert.ToString(f.GridView2.GetRowCellValue(0, "AcCode")))
                            Assert.Equal("T75 NARRATION", f.TxtNar.Text)
                            Assert.True(f.CmdSave.Enabled)
@@ -178,14 +157,7 @@ Public Class JournalVoucherFaultTests
                            Type(g, 0, "Branch", "T67")
                            Type(g, 0, "DrAmount", "25")
                            f.TxtNar.Text = "T75 NARRATION"
-                           ' The service cannot be reached while saving.
-                           Dim url = m_URL
-                           m_URL = "http://127.0.0.1:9/DBService.asmx"
-                           Try
-                               f.CmdSave.PerformClick()
-                           Finally
-                               m_URL = url
-                           End Try
+                           SaveUnreachable(f.CmdSave)
                            Assert.Equal("C001", Convert.ToString(f.GridView2.GetRowCellValue(0, "AcCode")))
                            Assert.Equal("T75 NARRATION", f.TxtNar.Text)
                            Assert.True(f.CmdSave.Enabled)

@@ -36,14 +36,7 @@ Public Class PaymentVoucherFaultTests
                    Cell(f.KtFlex1, 1, 1, "S001")
                    Cell(f.KtFlex1, 1, 5, "500")
                    f.TxtNar.Text = "T75 NARRATION"
-                   ' The service cannot be reached while saving.
-                   Dim url = m_URL
-                   m_URL = "http://127.0.0.1:9/DBService.asmx"
-                   Try
-                       f.CmdSave.PerformClick()
-                   Finally
-                       m_URL = url
-                   End Try
+                   SaveUnreachable(f.CmdSave)
                    Assert.Equal("S001", f.KtFlex1.get_TextMatrix(1, 1).Trim())
                    Assert.Equal("T75 NARRATION", f.TxtNar.Text)
                    Assert.True(f.CmdSave.Enabled)
@@ -64,14 +57,7 @@ Public Class PaymentVoucherFaultTests
                    Type(g, 0, "Branch", "HO")
                    Type(g, 0, "DrAmount", "145")
                    f.TxtNar.Text = "T75 NARRATION"
-                   ' The service cannot be reached while saving.
-                   Dim url = m_URL
-                   m_URL = "http://127.0.0.1:9/DBService.asmx"
-                   Try
-                       f.CmdSave.PerformClick()
-                   Finally
-                       m_URL = url
-                   End Try
+                   SaveUnreachable(f.CmdSave)
                    Assert.Equal("S001", Convert.ToString(f.GridView2.GetRowCellValue(0, "AcCode")))
                    Assert.Equal("T75 NARRATION", f.TxtNar.Text)
                    Assert.True(f.CmdSave.Enabled)
@@ -92,14 +78,7 @@ Public Class PaymentVoucherFaultTests
                    Type(g, 0, "Branch", "HO")
                    Type(g, 0, "DrAmount", "235")
                    f.TxtNar.Text = "T75 NARRATION"
-                   ' The service cannot be reached while saving.
-                   Dim url = m_URL
-                   m_URL = "http://127.0.0.1:9/DBService.asmx"
-                   Try
-                       f.CmdSave.PerformClick()
-                   Finally
-                       m_URL = url
-                   End Try
+                   SaveUnreachable(f.CmdSave)
                    Assert.Equal("S001", Convert.ToString(f.GridView2.GetRowCellValue(0, "AcCode")))
                    Assert.Equal("T75 NARRATION", f.TxtNar.Text)
                    Assert.True(f.CmdSave.Enabled)

@@ -120,15 +120,4 @@ Public Class PdcVoucherFaultTests
                    f.Close()
                End Sub)
     End Sub
-
-    ''' <summary>Clicks save while the service cannot be reached.</summary>
-    Private Shared Sub SaveUnreachable(save As Button)
-        Dim url = m_URL
-        m_URL = "http://127.0.0.1:9/DBService.asmx"
-        Try
-            save.PerformClick()
-        Finally
-            m_URL = url
-        End Try
-    End Sub
 End Class

@@ -27,13 +27,7 @@ Public Class ReceiptAndMasterFaultTests
         Type(g, 0, "le_cod", "V9NL")
         Type(g, 0, "le_amt", "40")
         nar.Text = "T75 NOTE"
-        Dim url = m_URL
-        m_URL = "http://127.0.0.1:9/DBService.asmx"
-        Try
-            save.PerformClick()
-        Finally
-            m_URL = url
-        End Try
+        SaveUnreachable(save)
         Assert.Equal("V9NL", Trim(Convert.ToString(g.Rows(0).Cells("le_cod").Value)))
         Assert.Equal("T75 NOTE", nar.Text)
         Assert.True(save.Enabled)

@@ -64,14 +64,7 @@ Public Class ReceiptVoucherFaultTests
                    Cell(f.KtFlex1, 1, 1, "C001")
                    Cell(f.KtFlex1, 1, 5, "700")
                    f.TxtNar.Text = "T75 NARRATION"
-                   ' The service cannot be reached while saving.
-                   Dim url = m_URL
-                   m_URL = "http://127.0.0.1:9/DBService.asmx"
-                   Try
-                       f.CmdSave.PerformClick()
-                   Finally
-                       m_URL = url
-                   End Try
+                   SaveUnreachable(f.CmdSave)
                    Assert.Equal("C001", f.KtFlex1.get_TextMatrix(1, 1).Trim())
                    Assert.Equal("T75 NARRATION", f.TxtNar.Text)
                    Assert.True(f.CmdSave.Enabled)
@@ -93,14 +86,7 @@ Public Class ReceiptVoucherFaultTests
                    Type(g, r, "Branch", "HO")
                    Type(g, r, "CrAmount", "50")
                    f.TxtNar.Text = "T75 NARRATION"
-                   ' The service cannot be reached while saving.
-                   Dim url = m_URL
-                   m_URL = "http://127.0.0.1:9/DBService.asmx"
-                   Try
-                       f.CmdSave.PerformClick()
-                   Finally
-                       m_URL = url
-                   End Try
+                   SaveUnreachable(f.CmdSave)
                    Assert.Equal("C001", Convert.ToString(f.GridView2.GetRowCellValue(0, "AcCode")))
                    Assert.Equal("T75 NARRATION", f.TxtNar.Text)
                    Assert.True(f.CmdSave.Enabled)
@@ -122,14 +108,7 @@ Public Class ReceiptVoucherFaultTests
                    Type(g, r, "Branch", "HO")
                    Type(g, r, "CrAmount", "60")
                    f.TxtNar.Text = "T75 NARRATION"
-                   ' The service cannot be reached while saving.
-                   Dim url = m_URL
-                   m_URL = "http://127.0.0.1:9/DBService.asmx"
-                   Try
-                       f.CmdSave.PerformClick()
-                   Finally
-                       m_URL = url
-                   End Try
+                   SaveUnreachable(f.CmdSave)
                    Assert.Equal("C001", Convert.ToString(f.GridView2.GetRowCellValue(0, "AcCode")))
                    Assert.Equal("T75 NARRATION", f.TxtNar.Text)
                    Assert.True(f.CmdSave.Enabled)

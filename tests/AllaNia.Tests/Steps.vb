@@ -7,6 +7,17 @@ Imports allaNia
 Friend Module Steps
     Private Const Flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance
 
+    ''' <summary>Clicks a voucher's Save while the service cannot be reached.</summary>
+    Sub SaveUnreachable(save As Button)
+        Dim url = m_URL
+        m_URL = "http://127.0.0.1:9/DBService.asmx"
+        Try
+            save.PerformClick()
+        Finally
+            m_URL = url
+        End Try
+    End Sub
+
     ''' <summary>A form's private field.</summary>
     Function Field(target As Object, name As String) As Object
         Return target.GetType().GetField(name, Flags).GetValue(target)
