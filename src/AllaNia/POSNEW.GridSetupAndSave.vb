@@ -21,12 +21,12 @@ Partial Public Class POSNEW
                 FileClose(1)
                 ' The file must be closed before this point so the print command can read it.
                 ' Shell returns without waiting for printing to finish.
-                Shell("print /d:" + StrPrintFile + " " + Application.StartupPath + "\" + Sysc.CompName + ".txt", AppWinStyle.Hide)
+                Shell("print /d:" + StrPrintFile + " """ + Application.StartupPath + "\" + Sysc.CompName + ".txt""", AppWinStyle.Hide)
             ElseIf Val(Sysc.CashDraw) = 1 Then
                 FileOpen(1, Application.StartupPath + "\" & Sysc.CompName & ".txt", OpenMode.Output)
                 PrintLine(1, Chr(27) + "p" & Chr(0) & Chr(25) & Chr(250))
                 FileClose(1)
-                Shell("print /d:" + StrPrintFile + " " + Application.StartupPath + "\" + Sysc.CompName + ".txt", AppWinStyle.Hide)
+                Shell("print /d:" + StrPrintFile + " """ + Application.StartupPath + "\" + Sysc.CompName + ".txt""", AppWinStyle.Hide)
             End If
         Catch ex As Exception
         End Try

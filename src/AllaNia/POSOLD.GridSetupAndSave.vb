@@ -23,7 +23,7 @@ Partial Public Class POSOLD
                 ' PrintLine adds a line terminator after the bytes in Stream.
                 PrintLine(1, Stream)
                 FileClose(1)
-                StrPrinter = "print /d:" & Draport & " " & Application.StartupPath & "\" & Sysc.CompName & ".txt"
+                StrPrinter = "print /d:" & Draport & " """ & Application.StartupPath & "\" & Sysc.CompName & ".txt"""
                 ' Shell does not wait, so this returns before the port has printed the file.
                 Shell(StrPrinter, AppWinStyle.Hide, False)
             ElseIf Val(Sysc.CashDraw) = 1 Then
@@ -31,7 +31,7 @@ Partial Public Class POSOLD
                 Stream = "" & Chr(27) & "p" & Chr(0) & Chr(25) & Chr(250) & ""
                 PrintLine(1, Stream)
                 FileClose(1)
-                StrPrinter = "print /d:" & Draport & " " & Application.StartupPath & "\" & Sysc.CompName & ".txt"
+                StrPrinter = "print /d:" & Draport & " """ & Application.StartupPath & "\" & Sysc.CompName & ".txt"""
                 Shell(StrPrinter, AppWinStyle.Hide, False)
             End If
         Catch ex As Exception
