@@ -615,13 +615,13 @@ Module ModuleSrch
         Dim sTitle As String
         Dim Search As Search_FrmNew
 
-        sQuery = "SELECT SY_CASHGRP as CashGroup, SY_CA as CashCode FROM groupmas with (nolock) "
+        sQuery = "SELECT SY_CASHGRP, SY_CA FROM sysc with (nolock) "
         sHead = "CashGroup                                 |Code        "
         sColT(0) = "SY_CASHGRP"
-        sColT(1) = "SY_CashCode"
+        sColT(1) = "SY_CA"
         Search = New Search_FrmNew()
         Search.RtnControl = Ctl
-        Search.SearchData(sQuery, "SY_CASHGRP", "SY_CashCode", Trim(Ctl.Text), 1, sHead, sColT, "D", "N", 0)
+        Search.SearchData(sQuery, "SY_CASHGRP", "SY_CA", Trim(Ctl.Text), 1, sHead, sColT, "D", "N", 0)
         Search.ShowDialog()
     End Sub
     Public Sub M_SrchVehCol(ByVal Ctl As System.Windows.Forms.Control)
