@@ -147,7 +147,7 @@ Public Class BillOut
             myds = DbService1.fvGetOUTBILLING(m_Constring, Format(MskDtt.Value, "yyyy-MM-dd"), Trim(txtBc.Text), TxtCode.Text, IIf(OptBill.Checked = True, "O", "L"))
         Else
             DbService1.Url = m_URL
-            myds = DbService1.fvGetOUTBILLING(m_Constring, Format(MskDtt.Value, "yyyy-MM-dd"), Trim(txtBc.Text), TxtCode.Text, IIf(OptBill.Checked = True, "O", "L"))
+            myds = DbService1.GetOUTREP(m_Constring, Format(MskDtt.Value, "yyyy-MM-dd"), Trim(txtBc.Text), TxtCode.Text, IIf(OptBill.Checked = True, "O", "L"), Trim(TxtRep.Text), IIf(ChkMaster.Checked = True, 1, 0), "svcuser", "YOUR_SERVICE_PASSWORD")
         End If
         T_dt = myds.Tables(0)
         Dim n_days As Integer
