@@ -661,6 +661,8 @@ Public Class DownloadOrder
         txtBillNo.Text = Trim(RnullS(DgvPend.Rows.Item(DgvPend.CurrentRow.Index).Cells("OrderNo").Value))
         txtBranch.Text = Trim(RnullS(DgvPend.Rows.Item(DgvPend.CurrentRow.Index).Cells("Code").Value))
         Panelmain.Enabled = True
+        ' The item panel that an approval hid is shown again for this request.
+        Panelmain.Visible = True
         ' Getreord must fill both RctData and Dt before Scatter runs. Scatter takes the header
         ' from RctData and one grid line per row of Dt.
         RctdataFn.Getreord(rnull(DgvPend.Rows.Item(DgvPend.CurrentRow.Index).Cells("vouno").Value), Trim(RnullS(DgvPend.Rows.Item(DgvPend.CurrentRow.Index).Cells("Code").Value)), RctData, Dt)

@@ -310,6 +310,27 @@ Public Class PurchaseJobTests
     End Sub
 
     <Fact>
+    Public Sub Branch_request_shows_the_next_pending_order_opened_after_an_approval()
+        Ui.Run(Sub()
+                   Dim m = Admin()
+                   CusOrder("PS2-AP1", 9304)
+                   CusOrder("PS2-AP2", 9305)
+                   Dim f = Request(m)
+                   Pick(f.DgvPend, "PS2-AP1", True)
+                   Ui.AnswerYes = True
+                   Try
+                       f.BtnSave.PerformClick()
+                   Finally
+                       Ui.AnswerYes = False
+                   End Try
+                   Pick(f.DgvPend, "PS2-AP2", True)
+                   Assert.Equal("PS2-AP2", f.txtBillNo.Text)
+                   Assert.True(f.DgvItem.Visible, "the opened order's lines are not on screen")
+                   f.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub Billing_takes_a_pending_customer_order_into_the_bill_and_saves_it_with_the_order()
         Ui.Run(Sub()
                    Dim m = Admin()
