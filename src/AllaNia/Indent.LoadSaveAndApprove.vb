@@ -322,8 +322,13 @@ Partial Public Class Indent
         ' program, so the same indent number overwrites the earlier file.
         lstrfile = "Order" & Trim(RnullS(RctData.Trhvn)) & ".pdf"
         Dim lstrTo_Address As String = ""
-        ' In this form, Supdata is filled by the supplier lookup in TxtCode_Validating.
-        lstrTo_Address = Supdata.Admail
+        ' The indent's supplier is a branch (the store); the mail goes to the address of that
+        ' branch's account.
+        Dim lSupBr As New ClassBrmas
+        Dim lSupAc As New ClassAcmas
+        BrdataFn.GetBrmas(Trim(RctData.Trhsucod), lSupBr, Srv)
+        SupdataFn.GetAcmas(Trim(lSupBr.BrAcCode), lSupAc, Srv)
+        lstrTo_Address = lSupAc.Admail
         dt_Rct_rpt = RctdataFn.RPT_INDENT(RctData.Trhvn, Trim(txtBranch.Text))
 
 

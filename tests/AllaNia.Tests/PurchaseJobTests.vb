@@ -362,9 +362,12 @@ Public Class PurchaseJobTests
                    Dim m = Admin()
                    Seed()
                    Dim Srv As New DBService.DBService With {.Url = m_URL}
+                   ' The indent's supplier is a branch (the store PS2B), whose account PS2SUP has the mail.
                    For Each s In {"update acaddress set ad_mail = 'buyer@ps2.test' where ad_acid = (select ac_id from acmas where ac_cod = 'PS2SUP')",
+                                  "update acaddress set ad_mail = 'other@ps2.test' where ad_acid = (select ac_id from acmas where ac_cod = 'PS2PUR')",
+                                  "insert into brmas (br_cod, br_nm, br_accod, br_prefix) select 'PS2B', 'PS2 BRANCH', 'PS2SUP', 'PB' where not exists (select 1 from brmas where br_cod = 'PS2B')",
                                   "delete from brindentdet where bi_vno = 9401 and bi_brcod = 'HO'", "delete from brindent where bi_vno = 9401 and bi_brcod = 'HO'",
-                                  "insert into brindent (bi_vno, bi_brcod, bi_dt, bi_sucod, bi_flg) values (9401, 'HO', '2026-11-07', 'PS2SUP', 'N')",
+                                  "insert into brindent (bi_vno, bi_brcod, bi_dt, bi_sucod, bi_flg) values (9401, 'HO', '2026-11-07', 'PS2B', 'N')",
                                   "insert into brindentdet (bi_vno, bi_brcod, bi_sno, bi_pmcod, bi_qty, bi_rt) values (9401, 'HO', 1, 'PS2P1', 12, 8)"}
                        Assert.True(Srv.fbUPDAquery(m_Constring, s, "", ""), s)
                    Next
@@ -373,8 +376,9 @@ Public Class PurchaseJobTests
                    Dim p = f.DgvPend.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells("VouNo").Value) = "9401")
                    f.DgvPend.CurrentCell = p.Cells("VouNo")
                    ClickCell(f.DgvPend, p.Index, f.DgvPend.Columns("VouNo").Index, twice:=True)
+                   ' The list is filtered by another supplier account.
                    f.cmbList.SelectedIndex = 1
-                   TypeIn(f.TxtCode, "PS2SUP")
+                   TypeIn(f.TxtCode, "PS2PUR")
                    ' The mail folder beside the program, where the indent is exported for mailing, and the
                    ' account the program sends from (Module1's m_Gmailac), as an installation has them.
                    IO.Directory.CreateDirectory(IO.Path.Combine(Application.StartupPath, "mail"))
