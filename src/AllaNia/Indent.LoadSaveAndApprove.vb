@@ -323,10 +323,12 @@ Partial Public Class Indent
         lstrfile = "Order" & Trim(RnullS(RctData.Trhvn)) & ".pdf"
         Dim lstrTo_Address As String = ""
         ' The indent's supplier is a branch (the store); the mail goes to the address of that
-        ' branch's account.
+        ' branch's account. GetBrmas moves m_Branchid, so it is put back after the lookup.
+        Dim lBrid As Double = m_Branchid
         Dim lSupBr As New ClassBrmas
         Dim lSupAc As New ClassAcmas
         BrdataFn.GetBrmas(Trim(RctData.Trhsucod), lSupBr, Srv)
+        m_Branchid = lBrid
         SupdataFn.GetAcmas(Trim(lSupBr.BrAcCode), lSupAc, Srv)
         lstrTo_Address = lSupAc.Admail
         dt_Rct_rpt = RctdataFn.RPT_INDENT(RctData.Trhvn, Trim(txtBranch.Text))
