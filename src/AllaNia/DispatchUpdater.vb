@@ -69,7 +69,7 @@ Public Class DispatchUpdater
         drag = False
     End Sub
 
-    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click, BtnMx.Click
+    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
         Me.WindowState = FormWindowState.Minimized
     End Sub
 
@@ -77,7 +77,7 @@ Public Class DispatchUpdater
         Me.Close()
     End Sub
 
-    Private Sub BtnMx_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnMx.Click, BtnMx.Click
+    Private Sub BtnMx_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnMx.Click
         Me.WindowState = FormWindowState.Normal
     End Sub
 

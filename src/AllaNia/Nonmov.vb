@@ -314,7 +314,7 @@ Public Class Nonmov
 
     End Sub
 
-    Private Sub TxtLoc_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TxtLoc.KeyDown
+    Private Sub TxtLoc_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
         If e.KeyCode = Keys.F3 Then
             If OptGrp.Checked = True Then
                 Call m_srchgenmas(TxtLoc)

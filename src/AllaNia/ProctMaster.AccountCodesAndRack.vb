@@ -239,7 +239,7 @@ Partial Public Class ProctMaster
     Private Sub PnlAcMas_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PnlHeader.MouseUp
         drag = False
     End Sub
-    Private Sub Button6_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button6.Click, BtnMx.Click
+    Private Sub Button6_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button6.Click
         Me.WindowState = FormWindowState.Minimized
     End Sub
     Private Sub Button5_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Button5.Click

@@ -765,9 +765,9 @@ Public Class RackNRate
     End Sub
 
     ''' <summary>
-    ''' Also runs for BtnMx, which has its own handler below, so a BtnMx click runs both.
+    ''' Minimises the window; BtnMx has its own handler below.
     ''' </summary>
-    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click, BtnMx.Click
+    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
         Me.WindowState = FormWindowState.Minimized
     End Sub
 

@@ -59,6 +59,23 @@ Public Class ProductQueryAndMasterFaultTests
     End Sub
 
     <Fact>
+    Public Sub Product_Master_s_restore_button_does_not_minimise_the_window()
+        Ui.Run(Sub()
+                   Dim m = Ui.Login("ADMIN", "admin")
+                   Try
+                       Dim f = OpenFrom(Of ProctMaster)(m.ProductMasterToolStripMenuItem)
+                       Dim states As New List(Of FormWindowState)
+                       AddHandler f.Resize, Sub() states.Add(f.WindowState)
+                       Click(f.BtnMx)
+                       Assert.DoesNotContain(FormWindowState.Minimized, states)
+                       Assert.Equal(FormWindowState.Normal, f.WindowState)
+                   Finally
+                       CloseAll()
+                   End Try
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub Product_Master_keeps_Save_off_for_a_user_without_add_or_edit_rights()
         Ui.Run(Sub()
                    Ui.OpenLogin().Close()

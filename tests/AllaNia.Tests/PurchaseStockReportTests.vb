@@ -288,6 +288,35 @@ Public Class PurchaseStockReportTests
     End Sub
 
     <Fact>
+    Public Sub Non_moving_items_shows_the_search_list_once_for_F3_in_the_code_box()
+        Ui.Run(Sub()
+                   Dim m = Ui.Login("ADMIN", "admin")
+                   m.NonMovingItemsToolStripMenuItem.PerformClick()
+                   Ui.Until(Function() Ui.Open(Of Nonmov)() IsNot Nothing)
+                   Dim f = Ui.Open(Of Nonmov)()
+                   Click(f.OptCom)
+                   f.TxtLoc.Select()
+                   ' Each search list that shows is counted and a company picked from it with Enter.
+                   Dim lists As New List(Of Search_FrmNew)
+                   Dim pick As New System.Windows.Forms.Timer With {.Interval = 200}
+                   AddHandler pick.Tick, Sub()
+                                             Dim s = Ui.Open(Of Search_FrmNew)()
+                                             If s Is Nothing OrElse Not s.Visible OrElse s.DgvSearch.RowCount = 0 OrElse lists.Contains(s) Then Return
+                                             lists.Add(s)
+                                             Dim v = s.GridControl1.Controls.OfType(Of DataGridView)().First()
+                                             v.Focus()
+                                             Key(v, Keys.Enter)
+                                         End Sub
+                   pick.Start()
+                   Key(f.TxtLoc, Keys.F3)
+                   pick.Stop()
+                   Assert.NotEqual("", Trim(f.TxtLoc.Text))
+                   Assert.Equal(1, lists.Count)
+                   f.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub Purchase_register_billwise_shows_heads_and_supplier()
         Sql("delete from ledger where le_vtyp in ('04','06') and le_vn = 901; insert into ledger (le_vtyp, le_vn, le_sn, le_dt, le_cod, le_acid, le_tc, le_trn, le_amt, le_rn, le_bc) values ('04',901,0,'2026-05-03','S001',4,'2',-1,550,'PB-901','HO'),('04',901,1,'2026-05-03','CASH',1,'1',1,500,'PB-901','HO'),('04',901,2,'2026-05-03','BANK1',2,'1',1,50,'PB-901','HO')")
         Ui.Run(Sub()
