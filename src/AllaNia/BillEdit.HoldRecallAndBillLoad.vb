@@ -132,9 +132,9 @@ Partial Public Class BillEdit
                 ' With no resolver, the document does not fetch external DTDs or entities while
                 ' loading.
                 doc.XmlResolver = Nothing
-                ' The file name is the selected list text, relative to the HOLD folder under the
+                ' The file name is the selected list text, relative to the hold folder under the
                 ' startup path.
-                doc.Load(Application.StartupPath + "\HOLD\" & Hfil)
+                doc.Load(Application.StartupPath + "\hold\" & Hfil)
 
                 ' The grid is cleared only after the file loads. A file that fails to load leaves
                 ' the current lines untouched.

@@ -155,7 +155,7 @@ Partial Public Class Billing
                 ' With no resolver, external DTDs and entities named in the hold file are not
                 ' fetched.
                 XMLdoc.XmlResolver = Nothing
-                XMLdoc.Load(Application.StartupPath & "\HOLD\" & Hfil)
+                XMLdoc.Load(Application.StartupPath & "\hold\" & Hfil)
                 ClearFlex()
                 ' Each Table element is one bill line. Header fields are repeated on every line,
                 ' so the last line that is loaded sets the header controls.
@@ -267,7 +267,8 @@ y3:
                 TxtMob.Focus()
 
             Catch ex As Exception
-
+                Calc_Total()
+                MsgBox(ex.Message)
             End Try
         End If
     End Sub

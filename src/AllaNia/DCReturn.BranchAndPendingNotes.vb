@@ -304,7 +304,7 @@ Partial Public Class DCReturn
     End Sub
 
     ''' <summary>
-    ''' Loads a held bill from the HOLD folder under the startup path, replacing the grid. An empty
+    ''' Loads a held bill from the hold folder under the startup path, replacing the grid. An empty
     ''' selection exits before the grid is cleared.
     ''' </summary>
     Private Sub ListHold_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles ListHold.KeyDown
@@ -322,7 +322,7 @@ Partial Public Class DCReturn
                     Exit Sub
                 End If
 
-                _xmldoc.Load(Application.StartupPath & "\HOLD\" & Hfil)
+                _xmldoc.Load(Application.StartupPath & "\hold\" & Hfil)
                 ' The grid is cleared before any node is read. A failure part way through is
                 ' caught below and leaves only the rows added so far.
                 Call ClearFlex()

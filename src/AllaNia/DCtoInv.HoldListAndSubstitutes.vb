@@ -68,10 +68,10 @@ Partial Public Class DCtoInv
                 If Len(Trim(Hfil)) = 0 Then
                     Exit Sub
                 End If
-                ' The held bill is read from the HOLD folder under the program's start folder. If
+                ' The held bill is read from the hold folder under the program's start folder. If
                 ' the load throws, control jumps to the Catch before the grid is cleared, so the
                 ' current lines stay as they were.
-                xdoc.Load(System.Windows.Forms.Application.StartupPath & "\HOLD\" & Hfil)
+                xdoc.Load(System.Windows.Forms.Application.StartupPath & "\hold\" & Hfil)
 
                 ClearFlex()
                 ' Rows are expected as Table elements directly under a DocumentElement root. Any

@@ -132,7 +132,7 @@ Partial Public Class JOBBILL
 
     End Sub
     ''' <summary>
-    ''' Enter loads the chosen held bill from the HOLD folder under the program folder into the item
+    ''' Enter loads the chosen held bill from the hold folder under the program folder into the item
     ''' grid.
     ''' </summary>
     Private Sub ListHold_KeyDown(sender As Object, e As KeyEventArgs) Handles ListHold.KeyDown
@@ -151,7 +151,7 @@ Partial Public Class JOBBILL
                 If Len(Trim(Hfil)) = 0 Then Exit Sub
                 ' With no resolver, the file cannot pull in external entities or DTDs.
                 XmlDoc.XmlResolver = Nothing
-                XmlDoc.Load(Application.StartupPath & "\HOLD\" & Hfil)
+                XmlDoc.Load(Application.StartupPath & "\hold\" & Hfil)
                 ' The grid is cleared first, so the held bill replaces any items already entered.
                 ClearFlex()
                 List = XmlDoc.DocumentElement.SelectNodes("/DocumentElement/Table")

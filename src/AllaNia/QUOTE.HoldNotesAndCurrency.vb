@@ -28,9 +28,9 @@ Partial Public Class QUOTE
                 ' With no resolver, external DTDs or entities referenced by the hold file are not
                 ' fetched while it loads.
                 Xhold.XmlResolver = Nothing
-                ' The hold file is read from the HOLD folder under the application's startup
+                ' The hold file is read from the hold folder under the application's startup
                 ' folder, using the list entry as the file name.
-                Xhold.Load(Application.StartupPath & "\HOLD\" & Hfil)
+                Xhold.Load(Application.StartupPath & "\hold\" & Hfil)
 
                 Dim K As System.Xml.XmlNodeList
                 Dim J As System.Xml.XmlNode

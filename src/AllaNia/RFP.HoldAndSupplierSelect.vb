@@ -26,7 +26,7 @@ Partial Public Class RFP
                 If Len(Trim(Hfil)) = 0 Then Exit Sub
                 ' The hold list is already hidden and the grid is cleared only after this load
                 ' succeeds, so an unreadable file leaves the current bill untouched.
-                doc.Load(Application.StartupPath & "\HOLD\" & Hfil)
+                doc.Load(Application.StartupPath & "\hold\" & Hfil)
                 ClearFlex()
                 '/////////////////////////////////////////////////////////
                 NodeList = doc.DocumentElement.SelectNodes("/DocumentElement/Table")

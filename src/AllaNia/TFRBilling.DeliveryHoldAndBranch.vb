@@ -433,7 +433,7 @@ Partial Public Class TFRBilling
             ListHold.Visible = False
             Try
                 If Len(Trim(Hfil)) = 0 Then Exit Sub
-                HXml.Load(Application.StartupPath & "\HOLD\" & Hfil)
+                HXml.Load(Application.StartupPath & "\hold\" & Hfil)
                 ' The grid is cleared only after the file loads, so an unreadable file leaves the
                 ' current bill untouched.
                 ClearFlex()
@@ -459,7 +459,7 @@ Partial Public Class TFRBilling
                     ' TRD_FRQ, TRD_DISAMT, TRD_MRP and TRD_SRT are optional. A missing node throws
                     ' on InnerText, the inner Catch swallows it, and the value stays 0. The other
                     ' fields are required: if one is missing, the outer Catch ends the load, keeps
-                    ' the rows already added and skips Calc_Total.
+                    ' the rows already added, totals them and shows the error.
                     Try
                         pertsi = rnull(node.SelectSingleNode("TRD_FRQ").InnerText)
                     Catch ex As Exception
@@ -507,7 +507,8 @@ Partial Public Class TFRBilling
                 Calc_Total()
                 TxtCrCode.Focus()
             Catch ex As Exception
-
+                Calc_Total()
+                MsgBox(ex.Message)
             End Try
 
         End If
