@@ -369,7 +369,9 @@ Partial Public Class BRReceiptvoucherZENNOMEX
 
     Private Sub DgvOut_MouseClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles DgvOut.MouseClick
         Try
-            ' A click toggles the row's selection, then recalculates the picker totals.
+            ' A click on the Select column toggles the row's selection, then recalculates the
+            ' picker totals.
+            If DgvOut.HitTest(e.X, e.Y).ColumnIndex <> DgvOut.Columns("Select").Index Then Exit Sub
             If RnullS(DgvOut.Rows(DgvOut.CurrentRow.Index).Cells("Select").Value) = "True" Then
 
                 DgvOut.Rows(DgvOut.CurrentRow.Index).Cells("Select").Value = False
@@ -394,6 +396,7 @@ Partial Public Class BRReceiptvoucherZENNOMEX
     Private Sub DgvOut_MouseDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles DgvOut.MouseDoubleClick
         Try
 
+            If DgvOut.HitTest(e.X, e.Y).ColumnIndex = DgvOut.Columns("Select").Index Then Exit Sub
             If RnullS(DgvOut.Rows(DgvOut.CurrentRow.Index).Cells("Select").Value) = "True" Then
 
                 DgvOut.Rows(DgvOut.CurrentRow.Index).Cells("Select").Value = False
