@@ -84,21 +84,16 @@ Public Class BillingFaultTests
                    b.TxtRc.Text = "R01"
                    b.TxtCrCode.Text = "C001"
                    DataLoad(b, "H1B3" & vbTab & "ITEM" & vbTab & "3" & vbTab & "0" & vbTab & "10" & vbTab & "0")
-                   Dim hold = IO.Path.Combine(Application.StartupPath, "hold")
-                   Dim before = If(IO.Directory.Exists(hold), IO.Directory.GetFiles(hold), {})
-                   Click(b.Btnsave)
+                   Dim held = Hold(b.Btnsave)
                    Assert.Equal(0.0, Val(b.LblNet.Text))
                    ' The held file loses its last line field, as a file written by an older version would.
-                   Dim held = IO.Directory.GetFiles(hold).Except(before).Single()
                    Dim x As New Xml.XmlDocument
                    x.Load(held)
                    Dim n = x.SelectSingleNode("/DocumentElement/Table/TRD_REM3")
                    n.ParentNode.RemoveChild(n)
                    x.Save(held)
-                   Click(b.BtnRecall)
-                   b.ListHold.SelectedItem = IO.Path.GetFileName(held)
                    Dim shown = Ui.LastMessage()
-                   Key(b.ListHold, Keys.Enter)
+                   Recall(b.BtnRecall, b.ListHold, held)
                    Assert.NotEqual(shown, Ui.LastMessage())
                    Assert.Equal("H1B3", b.KtFlex1.TextMatrix(1, 1))
                    Assert.Equal(30.0, Val(b.LblNet.Text))

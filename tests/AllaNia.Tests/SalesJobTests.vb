@@ -726,17 +726,6 @@ Public Class SalesJobTests
                End Sub)
     End Sub
 
-    ''' <summary>Holds the bill on screen with its hold button, then recalls the held file from its recall list with Enter.</summary>
-    Private Shared Sub HoldAndRecall(save As Button, recall As Button, list As ListBox)
-        Dim hold = IO.Path.Combine(Application.StartupPath, "hold")
-        Dim before = If(IO.Directory.Exists(hold), IO.Directory.GetFiles(hold), {})
-        Click(save)
-        Dim held = IO.Directory.GetFiles(hold).Except(before).Single()
-        Click(recall)
-        list.SelectedItem = IO.Path.GetFileName(held)
-        Key(list, Keys.Enter)
-    End Sub
-
     <Fact>
     Public Sub A_held_bill_comes_back_with_its_lines_on_the_quotation_request_for_proposal_bill_edit_and_DC_to_invoice()
         Ui.Run(Sub()
@@ -747,7 +736,7 @@ Public Class SalesJobTests
                    TypeIn(q.TxtCrCode, "C001")
                    Steps.Cell(q.KtFlex1, 1, 1, "S2HB")
                    Steps.Cell(q.KtFlex1, 1, 3, "2")
-                   HoldAndRecall(q.Btnsave, q.BtnUpdate, q.ListHold)
+                   Recall(q.BtnUpdate, q.ListHold, Hold(q.Btnsave))
                    Assert.Equal("S2HB", q.KtFlex1.TextMatrix(1, 1))
                    Assert.Equal(30.0, Val(q.LblNet.Text))
                    Close()
@@ -755,7 +744,7 @@ Public Class SalesJobTests
                    r.TxtRc.Text = "R01"
                    Steps.Cell(r.KtFlex1, 1, 1, "S2HB")
                    Steps.Cell(r.KtFlex1, 1, 3, "4")
-                   HoldAndRecall(r.Btnsave, r.BtnUpdate, r.ListHold)
+                   Recall(r.BtnUpdate, r.ListHold, Hold(r.Btnsave))
                    Assert.Equal("S2HB", r.KtFlex1.get_TextMatrix(1, 1))
                    Assert.Equal(60.0, Val(r.LblNet.Text))
                    Close()
@@ -763,7 +752,7 @@ Public Class SalesJobTests
                    d.TxtCrCode.Text = "C001"
                    Steps.Cell(d.KtFlex1, 1, 1, "S2HB")
                    Steps.Cell(d.KtFlex1, 1, 3, "3")
-                   HoldAndRecall(d.Btnsave, d.BtnRecall, d.ListHold)
+                   Recall(d.BtnRecall, d.ListHold, Hold(d.Btnsave))
                    Assert.Equal("S2HB", d.KtFlex1.TextMatrix(1, 1))
                    Assert.Equal(45.0, Val(d.LblNet.Text))
                    Close()
@@ -771,7 +760,7 @@ Public Class SalesJobTests
                    b.TxtCrCode.Text = "C001"
                    Steps.Cell(b.KtFlex1, 1, 1, "S2HB")
                    Steps.Cell(b.KtFlex1, 1, 3, "5")
-                   HoldAndRecall(b.Btnsave, b.BtnRecall, b.ListHold)
+                   Recall(b.BtnRecall, b.ListHold, Hold(b.Btnsave))
                    Assert.Equal("S2HB", b.KtFlex1.TextMatrix(1, 1))
                    Assert.Equal(75.0, Val(b.LblNet.Text))
                    Close()

@@ -94,6 +94,21 @@ Public Module Screens
         Click(g, r.X + 5, r.Y + 5, twice)
     End Sub
 
+    ''' <summary>Clicks a screen's hold button and returns the path of the file it held the bill in.</summary>
+    Public Function Hold(save As Button) As String
+        Dim folder = IO.Path.Combine(Application.StartupPath, "hold")
+        Dim before = If(IO.Directory.Exists(folder), IO.Directory.GetFiles(folder), {})
+        Click(save)
+        Return IO.Directory.GetFiles(folder).Except(before).Single()
+    End Function
+
+    ''' <summary>Clicks a screen's recall button and takes the held file from its list with Enter.</summary>
+    Public Sub Recall(recall As Button, list As ListBox, held As String)
+        Click(recall)
+        list.SelectedItem = IO.Path.GetFileName(held)
+        Key(list, Keys.Enter)
+    End Sub
+
     ''' <summary>Closes every screen the test opened, so the next test starts from the login.</summary>
     Public Sub CloseAll()
         For Each f In Application.OpenForms.OfType(Of Form)().Where(Function(x) x.GetType().Namespace = "allaNia" AndAlso TypeOf x IsNot allaNia.Mainform).ToList()
