@@ -24,7 +24,9 @@ rc=0
 vb=tests/AllaNia.Tests/bin/Debug/net48
 cp "$pkgs"/xunit.runner.console/2.9.3/tools/net48/* "$vb/"
 # Mono 6.8 can fault in its timer thread as it shuts down, after the results are written, and exit
-# with 1: then the results decide.
+# with 1: then the results decide. no-gdb-backtrace leaves out the crash report's thread dump,
+# which can wait forever on the runner's other threads.
+export MONO_DEBUG=no-gdb-backtrace
 xvfb-run -a -s "-screen 0 1280x1024x24" mono "$vb/xunit.console.exe" "$vb/AllaNia.Tests.dll" -noappdomain -xml "$out/vb.xml" || {
   a=$(grep -o '<assembly [^>]*' "$out/vb.xml" 2>/dev/null)
   [[ "$a" == *' total="'[1-9]* && "$a" == *' failed="0"'* && "$a" == *' errors="0"'* ]] || rc=1; }
